@@ -1,0 +1,67 @@
+Partial Class DlgImportFile
+    Inherits BelsaVik._inheritForm
+
+
+    Friend WithEvents plHeader As System.Windows.Forms.Panel
+    Friend WithEvents pldgvImportData As System.Windows.Forms.Panel
+    Friend WithEvents plControl As System.Windows.Forms.Panel
+    Friend WithEvents dgvResource As System.Windows.Forms.DataGridView
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents btPassed As System.Windows.Forms.Button
+    Friend WithEvents btAll As System.Windows.Forms.Button
+    Friend WithEvents cbAll As System.Windows.Forms.CheckBox
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbType As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbBrowse As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbLanguage As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbBudget As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btBlock As System.Windows.Forms.Button
+    Friend WithEvents lInfo As System.Windows.Forms.Label
+    Friend WithEvents tsbImport As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents bgWorker As System.ComponentModel.BackgroundWorker
+    Friend WithEvents tsbLocation As System.Windows.Forms.ToolStripButton
+    Friend WithEvents CMS As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents SeeRecTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SeeDBTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SeeALLTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SeeFileTSM As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents btnDownload As System.Windows.Forms.Button
+    Friend WithEvents dlgBrowse As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents BgWorkerRecord As System.ComponentModel.BackgroundWorker
+    Friend WithEvents lbNote As System.Windows.Forms.Label
+    Friend WithEvents ColCheckBox As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents ColnCount As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColState As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents ColStateFlag As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColFileDup As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents ColFileDupFlag As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColDBDup As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents ColDBDupFlag As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents CoACQDup As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents ACQCODE As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColACQDupFlag As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColTitle As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColAuthor As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColISN As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColLangCode As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColLanguage As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColYear As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColEdition As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColUnit As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColCopy As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColExpireDate As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColLocationID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColLocation As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColReason As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColCoverPrice As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColNetPrice As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColQuantity As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColBudgetID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColBudget As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColUnitID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColUnitNAME As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColVendorID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColVendor As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

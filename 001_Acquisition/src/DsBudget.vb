@@ -1,0 +1,9 @@
+Partial Class DsBudget
+    Partial Class dtCancelDataTable
+
+    End Class
+
+End Class
+
+Partial Class DsBudget
+End Class

@@ -1,0 +1,76 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FrmClaim
+    Inherits BelsaVik._inheritForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmClaim))
+        Me.tabSelect = New System.Windows.Forms.TabControl
+        Me.TabPage1 = New System.Windows.Forms.TabPage
+        Me.TabPage3 = New System.Windows.Forms.TabPage
+        Me.pnlBackground.SuspendLayout()
+        Me.tabSelect.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'pnlBackground
+        '
+        Me.pnlBackground.Controls.Add(Me.tabSelect)
+        resources.ApplyResources(Me.pnlBackground, "pnlBackground")
+        '
+        'lblTitle
+        '
+        resources.ApplyResources(Me.lblTitle, "lblTitle")
+        '
+        'tabSelect
+        '
+        Me.tabSelect.Controls.Add(Me.TabPage1)
+        Me.tabSelect.Controls.Add(Me.TabPage3)
+        resources.ApplyResources(Me.tabSelect, "tabSelect")
+        Me.tabSelect.Name = "tabSelect"
+        Me.tabSelect.SelectedIndex = 0
+        '
+        'TabPage1
+        '
+        Me.TabPage1.BackColor = System.Drawing.Color.WhiteSmoke
+        resources.ApplyResources(Me.TabPage1, "TabPage1")
+        Me.TabPage1.Name = "TabPage1"
+        '
+        'TabPage3
+        '
+        Me.TabPage3.BackColor = System.Drawing.Color.WhiteSmoke
+        resources.ApplyResources(Me.TabPage3, "TabPage3")
+        Me.TabPage3.Name = "TabPage3"
+        '
+        'FrmClaim
+        '
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
+        resources.ApplyResources(Me, "$this")
+        Me.Name = "FrmClaim"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
+        Me.pnlBackground.ResumeLayout(False)
+        Me.tabSelect.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents tabSelect As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+End Class

@@ -1,0 +1,538 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FrmImportVendor
+    Inherits BelsaVik._inheritForm
+
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmImportVendor))
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.TableLayoutPanel5 = New System.Windows.Forms.TableLayoutPanel()
+        Me.help = New System.Windows.Forms.Label()
+        Me.txtFile = New System.Windows.Forms.TextBox()
+        Me.btnOpen = New System.Windows.Forms.Button()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.btnDownload = New System.Windows.Forms.Button()
+        Me.btnPreview = New System.Windows.Forms.Button()
+        Me.Frame3 = New System.Windows.Forms.GroupBox()
+        Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
+        Me.ckbVendor = New System.Windows.Forms.CheckBox()
+        Me.ckbBookShop = New System.Windows.Forms.CheckBox()
+        Me.ckbPublisher = New System.Windows.Forms.CheckBox()
+        Me.ckbDoner = New System.Windows.Forms.CheckBox()
+        Me.ckbEDB = New System.Windows.Forms.CheckBox()
+        Me.GroupBox2 = New System.Windows.Forms.GroupBox()
+        Me.TableLayoutPanel3 = New System.Windows.Forms.TableLayoutPanel()
+        Me.btnCancel = New System.Windows.Forms.Button()
+        Me.btnImport = New System.Windows.Forms.Button()
+        Me.GroupBox3 = New System.Windows.Forms.GroupBox()
+        Me.dgv = New System.Windows.Forms.DataGridView()
+        Me.message = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.lblPercent = New System.Windows.Forms.Label()
+        Me.Frame2 = New System.Windows.Forms.GroupBox()
+        Me.TableLayoutPanel4 = New System.Windows.Forms.TableLayoutPanel()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.recimpinsert = New System.Windows.Forms.Label()
+        Me.recimpcancel = New System.Windows.Forms.Label()
+        Me.recimperror = New System.Windows.Forms.Label()
+        Me.recimptotal = New System.Windows.Forms.Label()
+        Me.imptotal = New System.Windows.Forms.Label()
+        Me.imperror = New System.Windows.Forms.Label()
+        Me.txtloop3 = New System.Windows.Forms.Label()
+        Me.impcancel = New System.Windows.Forms.Label()
+        Me.txtlooptotal = New System.Windows.Forms.Label()
+        Me.txtloop1 = New System.Windows.Forms.Label()
+        Me.txtloop2 = New System.Windows.Forms.Label()
+        Me.impinsert = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.txtloopRepeat = New System.Windows.Forms.Label()
+        Me.ProgressBar1 = New System.Windows.Forms.ProgressBar()
+        Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog()
+        Me.SaveFileDialog1 = New System.Windows.Forms.SaveFileDialog()
+        Me.DataGridViewTextBoxColumn1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.bgWorker = New System.ComponentModel.BackgroundWorker()
+        Me.pnlBackground.SuspendLayout()
+        Me.GroupBox1.SuspendLayout()
+        Me.TableLayoutPanel5.SuspendLayout()
+        Me.Frame3.SuspendLayout()
+        Me.TableLayoutPanel1.SuspendLayout()
+        Me.GroupBox2.SuspendLayout()
+        Me.TableLayoutPanel3.SuspendLayout()
+        Me.GroupBox3.SuspendLayout()
+        CType(Me.dgv, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Frame2.SuspendLayout()
+        Me.TableLayoutPanel4.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'pnlBackground
+        '
+        Me.pnlBackground.Controls.Add(Me.GroupBox3)
+        Me.pnlBackground.Controls.Add(Me.GroupBox2)
+        Me.pnlBackground.Controls.Add(Me.Frame3)
+        Me.pnlBackground.Controls.Add(Me.GroupBox1)
+        resources.ApplyResources(Me.pnlBackground, "pnlBackground")
+        '
+        'lblTitle
+        '
+        resources.ApplyResources(Me.lblTitle, "lblTitle")
+        '
+        'GroupBox1
+        '
+        resources.ApplyResources(Me.GroupBox1, "GroupBox1")
+        Me.GroupBox1.Controls.Add(Me.TableLayoutPanel5)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.TabStop = False
+        '
+        'TableLayoutPanel5
+        '
+        resources.ApplyResources(Me.TableLayoutPanel5, "TableLayoutPanel5")
+        Me.TableLayoutPanel5.Controls.Add(Me.help, 0, 1)
+        Me.TableLayoutPanel5.Controls.Add(Me.txtFile, 0, 0)
+        Me.TableLayoutPanel5.Controls.Add(Me.btnOpen, 3, 0)
+        Me.TableLayoutPanel5.Controls.Add(Me.Label1, 1, 1)
+        Me.TableLayoutPanel5.Controls.Add(Me.btnDownload, 3, 1)
+        Me.TableLayoutPanel5.Name = "TableLayoutPanel5"
+        '
+        'help
+        '
+        resources.ApplyResources(Me.help, "help")
+        Me.help.ForeColor = System.Drawing.Color.Black
+        Me.help.Name = "help"
+        '
+        'txtFile
+        '
+        Me.txtFile.AcceptsReturn = True
+        resources.ApplyResources(Me.txtFile, "txtFile")
+        Me.txtFile.BackColor = System.Drawing.SystemColors.Control
+        Me.txtFile.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TableLayoutPanel5.SetColumnSpan(Me.txtFile, 3)
+        Me.txtFile.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.txtFile.ForeColor = System.Drawing.Color.DimGray
+        Me.txtFile.Name = "txtFile"
+        Me.txtFile.ReadOnly = True
+        '
+        'btnOpen
+        '
+        resources.ApplyResources(Me.btnOpen, "btnOpen")
+        Me.btnOpen.Image = My.Resources.Resources.Open24
+        Me.btnOpen.Name = "btnOpen"
+        Me.btnOpen.UseVisualStyleBackColor = True
+        '
+        'Label1
+        '
+        resources.ApplyResources(Me.Label1, "Label1")
+        Me.TableLayoutPanel5.SetColumnSpan(Me.Label1, 2)
+        Me.Label1.Name = "Label1"
+        '
+        'btnDownload
+        '
+        resources.ApplyResources(Me.btnDownload, "btnDownload")
+        Me.btnDownload.Image = My.Resources.Resources.Download24
+        Me.btnDownload.Name = "btnDownload"
+        Me.btnDownload.UseVisualStyleBackColor = True
+        '
+        'btnPreview
+        '
+        resources.ApplyResources(Me.btnPreview, "btnPreview")
+        Me.btnPreview.Image = My.Resources.Resources.Search24x24
+        Me.btnPreview.Name = "btnPreview"
+        Me.btnPreview.UseVisualStyleBackColor = True
+        '
+        'Frame3
+        '
+        resources.ApplyResources(Me.Frame3, "Frame3")
+        Me.Frame3.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.Frame3.Controls.Add(Me.TableLayoutPanel1)
+        Me.Frame3.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.Frame3.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.Frame3.Name = "Frame3"
+        Me.Frame3.TabStop = False
+        '
+        'TableLayoutPanel1
+        '
+        resources.ApplyResources(Me.TableLayoutPanel1, "TableLayoutPanel1")
+        Me.TableLayoutPanel1.Controls.Add(Me.ckbVendor, 0, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.ckbBookShop, 1, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.ckbPublisher, 2, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.ckbDoner, 0, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.ckbEDB, 1, 1)
+        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
+        '
+        'ckbVendor
+        '
+        resources.ApplyResources(Me.ckbVendor, "ckbVendor")
+        Me.ckbVendor.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.ckbVendor.Name = "ckbVendor"
+        Me.ckbVendor.UseVisualStyleBackColor = True
+        '
+        'ckbBookShop
+        '
+        resources.ApplyResources(Me.ckbBookShop, "ckbBookShop")
+        Me.ckbBookShop.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.ckbBookShop.Name = "ckbBookShop"
+        Me.ckbBookShop.UseVisualStyleBackColor = True
+        '
+        'ckbPublisher
+        '
+        resources.ApplyResources(Me.ckbPublisher, "ckbPublisher")
+        Me.ckbPublisher.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.ckbPublisher.Name = "ckbPublisher"
+        Me.ckbPublisher.UseVisualStyleBackColor = True
+        '
+        'ckbDoner
+        '
+        resources.ApplyResources(Me.ckbDoner, "ckbDoner")
+        Me.ckbDoner.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.ckbDoner.Name = "ckbDoner"
+        Me.ckbDoner.UseVisualStyleBackColor = True
+        '
+        'ckbEDB
+        '
+        resources.ApplyResources(Me.ckbEDB, "ckbEDB")
+        Me.TableLayoutPanel1.SetColumnSpan(Me.ckbEDB, 2)
+        Me.ckbEDB.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.ckbEDB.Name = "ckbEDB"
+        Me.ckbEDB.UseVisualStyleBackColor = True
+        '
+        'GroupBox2
+        '
+        Me.GroupBox2.Controls.Add(Me.btnPreview)
+        Me.GroupBox2.Controls.Add(Me.TableLayoutPanel3)
+        resources.ApplyResources(Me.GroupBox2, "GroupBox2")
+        Me.GroupBox2.Name = "GroupBox2"
+        Me.GroupBox2.TabStop = False
+        '
+        'TableLayoutPanel3
+        '
+        resources.ApplyResources(Me.TableLayoutPanel3, "TableLayoutPanel3")
+        Me.TableLayoutPanel3.Controls.Add(Me.btnCancel, 1, 0)
+        Me.TableLayoutPanel3.Controls.Add(Me.btnImport, 0, 0)
+        Me.TableLayoutPanel3.Name = "TableLayoutPanel3"
+        '
+        'btnCancel
+        '
+        resources.ApplyResources(Me.btnCancel, "btnCancel")
+        Me.btnCancel.BackColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.btnCancel.Cursor = System.Windows.Forms.Cursors.Default
+        Me.btnCancel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.btnCancel.Name = "btnCancel"
+        Me.btnCancel.UseVisualStyleBackColor = False
+        '
+        'btnImport
+        '
+        resources.ApplyResources(Me.btnImport, "btnImport")
+        Me.btnImport.BackColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.btnImport.Cursor = System.Windows.Forms.Cursors.Default
+        Me.btnImport.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.btnImport.Name = "btnImport"
+        Me.btnImport.UseVisualStyleBackColor = False
+        '
+        'GroupBox3
+        '
+        Me.GroupBox3.Controls.Add(Me.dgv)
+        Me.GroupBox3.Controls.Add(Me.lblPercent)
+        Me.GroupBox3.Controls.Add(Me.Frame2)
+        Me.GroupBox3.Controls.Add(Me.ProgressBar1)
+        resources.ApplyResources(Me.GroupBox3, "GroupBox3")
+        Me.GroupBox3.Name = "GroupBox3"
+        Me.GroupBox3.TabStop = False
+        '
+        'dgv
+        '
+        Me.dgv.AllowUserToAddRows = False
+        Me.dgv.AllowUserToDeleteRows = False
+        Me.dgv.AllowUserToResizeColumns = False
+        Me.dgv.AllowUserToResizeRows = False
+        Me.dgv.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
+        Me.dgv.BackgroundColor = System.Drawing.Color.WhiteSmoke
+        Me.dgv.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.dgv.CellBorderStyle = System.Windows.Forms.DataGridViewCellBorderStyle.None
+        Me.dgv.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgv.ColumnHeadersVisible = False
+        Me.dgv.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.message})
+        DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle1.BackColor = System.Drawing.Color.WhiteSmoke
+        DataGridViewCellStyle1.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold)
+        DataGridViewCellStyle1.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle1.SelectionBackColor = System.Drawing.Color.Transparent
+        DataGridViewCellStyle1.SelectionForeColor = System.Drawing.Color.Transparent
+        DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgv.DefaultCellStyle = DataGridViewCellStyle1
+        Me.dgv.GridColor = System.Drawing.Color.WhiteSmoke
+        resources.ApplyResources(Me.dgv, "dgv")
+        Me.dgv.MultiSelect = False
+        Me.dgv.Name = "dgv"
+        Me.dgv.ReadOnly = True
+        Me.dgv.RowHeadersVisible = False
+        '
+        'message
+        '
+        Me.message.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
+        DataGridViewCellStyle2.BackColor = System.Drawing.Color.WhiteSmoke
+        DataGridViewCellStyle2.SelectionBackColor = System.Drawing.Color.Transparent
+        DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.message.DefaultCellStyle = DataGridViewCellStyle2
+        resources.ApplyResources(Me.message, "message")
+        Me.message.Name = "message"
+        Me.message.ReadOnly = True
+        '
+        'lblPercent
+        '
+        resources.ApplyResources(Me.lblPercent, "lblPercent")
+        Me.lblPercent.ForeColor = System.Drawing.Color.Black
+        Me.lblPercent.Name = "lblPercent"
+        '
+        'Frame2
+        '
+        Me.Frame2.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.Frame2.Controls.Add(Me.TableLayoutPanel4)
+        Me.Frame2.FlatStyle = System.Windows.Forms.FlatStyle.System
+        resources.ApplyResources(Me.Frame2, "Frame2")
+        Me.Frame2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.Frame2.Name = "Frame2"
+        Me.Frame2.TabStop = False
+        '
+        'TableLayoutPanel4
+        '
+        resources.ApplyResources(Me.TableLayoutPanel4, "TableLayoutPanel4")
+        Me.TableLayoutPanel4.Controls.Add(Me.Label4, 2, 2)
+        Me.TableLayoutPanel4.Controls.Add(Me.recimpinsert, 2, 1)
+        Me.TableLayoutPanel4.Controls.Add(Me.recimpcancel, 2, 4)
+        Me.TableLayoutPanel4.Controls.Add(Me.recimperror, 2, 3)
+        Me.TableLayoutPanel4.Controls.Add(Me.recimptotal, 2, 0)
+        Me.TableLayoutPanel4.Controls.Add(Me.imptotal, 0, 0)
+        Me.TableLayoutPanel4.Controls.Add(Me.imperror, 0, 3)
+        Me.TableLayoutPanel4.Controls.Add(Me.txtloop3, 1, 4)
+        Me.TableLayoutPanel4.Controls.Add(Me.impcancel, 0, 4)
+        Me.TableLayoutPanel4.Controls.Add(Me.txtlooptotal, 1, 0)
+        Me.TableLayoutPanel4.Controls.Add(Me.txtloop1, 1, 1)
+        Me.TableLayoutPanel4.Controls.Add(Me.txtloop2, 1, 3)
+        Me.TableLayoutPanel4.Controls.Add(Me.impinsert, 0, 1)
+        Me.TableLayoutPanel4.Controls.Add(Me.Label2, 0, 2)
+        Me.TableLayoutPanel4.Controls.Add(Me.txtloopRepeat, 1, 2)
+        Me.TableLayoutPanel4.Name = "TableLayoutPanel4"
+        '
+        'Label4
+        '
+        resources.ApplyResources(Me.Label4, "Label4")
+        Me.Label4.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.Label4.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label4.ForeColor = System.Drawing.Color.Black
+        Me.Label4.Name = "Label4"
+        '
+        'recimpinsert
+        '
+        resources.ApplyResources(Me.recimpinsert, "recimpinsert")
+        Me.recimpinsert.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.recimpinsert.Cursor = System.Windows.Forms.Cursors.Default
+        Me.recimpinsert.ForeColor = System.Drawing.Color.Black
+        Me.recimpinsert.Name = "recimpinsert"
+        '
+        'recimpcancel
+        '
+        resources.ApplyResources(Me.recimpcancel, "recimpcancel")
+        Me.recimpcancel.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.recimpcancel.Cursor = System.Windows.Forms.Cursors.Default
+        Me.recimpcancel.ForeColor = System.Drawing.Color.Black
+        Me.recimpcancel.Name = "recimpcancel"
+        '
+        'recimperror
+        '
+        resources.ApplyResources(Me.recimperror, "recimperror")
+        Me.recimperror.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.recimperror.Cursor = System.Windows.Forms.Cursors.Default
+        Me.recimperror.ForeColor = System.Drawing.Color.Black
+        Me.recimperror.Name = "recimperror"
+        '
+        'recimptotal
+        '
+        resources.ApplyResources(Me.recimptotal, "recimptotal")
+        Me.recimptotal.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.recimptotal.Cursor = System.Windows.Forms.Cursors.Default
+        Me.recimptotal.ForeColor = System.Drawing.Color.Black
+        Me.recimptotal.Name = "recimptotal"
+        '
+        'imptotal
+        '
+        Me.imptotal.BackColor = System.Drawing.Color.Transparent
+        Me.imptotal.Cursor = System.Windows.Forms.Cursors.Default
+        resources.ApplyResources(Me.imptotal, "imptotal")
+        Me.imptotal.ForeColor = System.Drawing.Color.Black
+        Me.imptotal.Name = "imptotal"
+        '
+        'imperror
+        '
+        Me.imperror.BackColor = System.Drawing.Color.Transparent
+        Me.imperror.Cursor = System.Windows.Forms.Cursors.Default
+        resources.ApplyResources(Me.imperror, "imperror")
+        Me.imperror.ForeColor = System.Drawing.Color.Black
+        Me.imperror.Name = "imperror"
+        '
+        'txtloop3
+        '
+        resources.ApplyResources(Me.txtloop3, "txtloop3")
+        Me.txtloop3.ForeColor = System.Drawing.Color.Black
+        Me.txtloop3.Name = "txtloop3"
+        '
+        'impcancel
+        '
+        Me.impcancel.BackColor = System.Drawing.Color.Transparent
+        Me.impcancel.Cursor = System.Windows.Forms.Cursors.Default
+        resources.ApplyResources(Me.impcancel, "impcancel")
+        Me.impcancel.ForeColor = System.Drawing.Color.Black
+        Me.impcancel.Name = "impcancel"
+        '
+        'txtlooptotal
+        '
+        resources.ApplyResources(Me.txtlooptotal, "txtlooptotal")
+        Me.txtlooptotal.ForeColor = System.Drawing.Color.Black
+        Me.txtlooptotal.Name = "txtlooptotal"
+        '
+        'txtloop1
+        '
+        resources.ApplyResources(Me.txtloop1, "txtloop1")
+        Me.txtloop1.ForeColor = System.Drawing.Color.Black
+        Me.txtloop1.Name = "txtloop1"
+        '
+        'txtloop2
+        '
+        resources.ApplyResources(Me.txtloop2, "txtloop2")
+        Me.txtloop2.ForeColor = System.Drawing.Color.Black
+        Me.txtloop2.Name = "txtloop2"
+        '
+        'impinsert
+        '
+        Me.impinsert.BackColor = System.Drawing.Color.Transparent
+        Me.impinsert.Cursor = System.Windows.Forms.Cursors.Default
+        resources.ApplyResources(Me.impinsert, "impinsert")
+        Me.impinsert.ForeColor = System.Drawing.Color.Black
+        Me.impinsert.Name = "impinsert"
+        '
+        'Label2
+        '
+        resources.ApplyResources(Me.Label2, "Label2")
+        Me.Label2.ForeColor = System.Drawing.Color.Black
+        Me.Label2.Name = "Label2"
+        '
+        'txtloopRepeat
+        '
+        resources.ApplyResources(Me.txtloopRepeat, "txtloopRepeat")
+        Me.txtloopRepeat.ForeColor = System.Drawing.Color.Black
+        Me.txtloopRepeat.Name = "txtloopRepeat"
+        '
+        'ProgressBar1
+        '
+        resources.ApplyResources(Me.ProgressBar1, "ProgressBar1")
+        Me.ProgressBar1.Name = "ProgressBar1"
+        '
+        'DataGridViewTextBoxColumn1
+        '
+        Me.DataGridViewTextBoxColumn1.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
+        DataGridViewCellStyle3.BackColor = System.Drawing.Color.AliceBlue
+        DataGridViewCellStyle3.SelectionBackColor = System.Drawing.Color.Transparent
+        DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.DataGridViewTextBoxColumn1.DefaultCellStyle = DataGridViewCellStyle3
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn1, "DataGridViewTextBoxColumn1")
+        Me.DataGridViewTextBoxColumn1.Name = "DataGridViewTextBoxColumn1"
+        '
+        'bgWorker
+        '
+        Me.bgWorker.WorkerReportsProgress = True
+        Me.bgWorker.WorkerSupportsCancellation = True
+        '
+        'FrmImportVendor
+        '
+        Me.AllowResize = False
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
+        resources.ApplyResources(Me, "$this")
+        Me.MaximizeBox = False
+        Me.Name = "FrmImportVendor"
+        Me.pnlBackground.ResumeLayout(False)
+        Me.pnlBackground.PerformLayout()
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        Me.TableLayoutPanel5.ResumeLayout(False)
+        Me.TableLayoutPanel5.PerformLayout()
+        Me.Frame3.ResumeLayout(False)
+        Me.Frame3.PerformLayout()
+        Me.TableLayoutPanel1.ResumeLayout(False)
+        Me.TableLayoutPanel1.PerformLayout()
+        Me.GroupBox2.ResumeLayout(False)
+        Me.GroupBox2.PerformLayout()
+        Me.TableLayoutPanel3.ResumeLayout(False)
+        Me.TableLayoutPanel3.PerformLayout()
+        Me.GroupBox3.ResumeLayout(False)
+        CType(Me.dgv, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Frame2.ResumeLayout(False)
+        Me.TableLayoutPanel4.ResumeLayout(False)
+        Me.TableLayoutPanel4.PerformLayout()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents TableLayoutPanel5 As System.Windows.Forms.TableLayoutPanel
+    Public WithEvents txtFile As System.Windows.Forms.TextBox
+    Public WithEvents Frame3 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents TableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel
+    Public WithEvents btnCancel As System.Windows.Forms.Button
+    Public WithEvents btnImport As System.Windows.Forms.Button
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblPercent As System.Windows.Forms.Label
+    Public WithEvents Frame2 As System.Windows.Forms.GroupBox
+    Friend WithEvents TableLayoutPanel4 As System.Windows.Forms.TableLayoutPanel
+    Public WithEvents recimpinsert As System.Windows.Forms.Label
+    Public WithEvents recimpcancel As System.Windows.Forms.Label
+    Public WithEvents recimperror As System.Windows.Forms.Label
+    Public WithEvents recimptotal As System.Windows.Forms.Label
+    Friend WithEvents imptotal As System.Windows.Forms.Label
+    Friend WithEvents imperror As System.Windows.Forms.Label
+    Friend WithEvents txtloop3 As System.Windows.Forms.Label
+    Friend WithEvents impcancel As System.Windows.Forms.Label
+    Friend WithEvents txtlooptotal As System.Windows.Forms.Label
+    Friend WithEvents txtloop1 As System.Windows.Forms.Label
+    Friend WithEvents txtloop2 As System.Windows.Forms.Label
+    Friend WithEvents impinsert As System.Windows.Forms.Label
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents ckbVendor As System.Windows.Forms.CheckBox
+    Friend WithEvents ckbBookShop As System.Windows.Forms.CheckBox
+    Friend WithEvents ckbPublisher As System.Windows.Forms.CheckBox
+    Friend WithEvents ckbDoner As System.Windows.Forms.CheckBox
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents btnPreview As System.Windows.Forms.Button
+    Friend WithEvents btnOpen As Button
+    Friend WithEvents bgWorker As System.ComponentModel.BackgroundWorker
+    Friend WithEvents Label1 As Label
+    Friend WithEvents btnDownload As Button
+    Friend WithEvents help As Label
+    Friend WithEvents dgv As DataGridView
+    Friend WithEvents message As DataGridViewTextBoxColumn
+    Public WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents txtloopRepeat As Label
+    Friend WithEvents ckbEDB As CheckBox
+End Class

@@ -1,0 +1,534 @@
+Imports BelsaVik
+
+Partial Public Class FrmSelectAcq
+    Inherits BelsaVik._inheritForm
+
+    Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        txtApprover.Clear()
+    End Sub
+
+    Private Sub dgvSuggestion_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvSuggestion.DoubleClick
+
+    End Sub
+
+    ''' <summary>
+    ''' Keeps ckbAll in step with the checkbox column (cell 0). EndEdit commits the clicked checkbox
+    ''' first, so the loops read its new value. Every exit path puts the cursor back to default.
+    ''' </summary>
+    Private Sub dgvSuggestion_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSuggestion.CellContentClick
+
+
+        Try
+            Me.Cursor = Cursors.WaitCursor
+            dgvSuggestion.EndEdit()
+            ' ---> กรณี มีข้อมูลใน   Grid
+            If dgvSuggestion.Rows.Count > 0 Then
+
+                Dim rowcount As Integer = 0
+                Dim tmpStr As String = dgvSuggestion.CurrentRow.Cells("ColACQBIBID").Value.ToString
+
+                ' With ckbAll on, the first row that is unchecked or has no value turns ckbAll
+                ' off.
+                If ckbAll.Checked Then
+                    For i As Integer = 0 To dgvSuggestion.RowCount - 1
+                        If dgvSuggestion.Rows(i).Cells(0).Value Is Nothing Then
+                            ckbAll.Checked = False
+                            Me.Cursor = Cursors.Default
+                            Exit Sub
+                        End If
+                        If Not CBool(dgvSuggestion.Rows(i).Cells(0).Value) Then
+                            ckbAll.Checked = False
+                            Me.Cursor = Cursors.Default
+                            Exit Sub
+                        End If
+
+                    Next
+                ElseIf Not ckbAll.Checked Then
+                    For i As Integer = 0 To dgvSuggestion.RowCount - 1
+                        ' A row with no value is skipped, not counted. So rowcount reaches
+                        ' Rows.Count only when every row is checked.
+                        If dgvSuggestion.Rows(i).Cells(0).Value Is Nothing Then Continue For
+                        ' Any unchecked row means not all rows are selected, and ckbAll stays off.
+                        If Not CBool(dgvSuggestion.Rows(i).Cells(0).Value) Then
+                            Me.Cursor = Cursors.Default
+                            Exit Sub
+                        Else
+                            If dgvSuggestion.Rows(i).Cells(0).Value Then
+                                rowcount += 1
+                            End If
+                        End If
+
+                    Next
+                    If rowcount = dgvSuggestion.Rows.Count Then ckbAll.Checked = True
+                End If
+            Else ' -- > กรณี ไม่มีข้อมูล
+
+            End If
+            Me.Cursor = Cursors.Default
+
+        Catch ex As Exception
+            Me.Cursor = Cursors.Default
+
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Each hover sets the text through getMessage, like the message boxes on this form.
+    ''' </summary>
+    Private Sub btnCreatePO_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCreatePO.MouseHover
+        Dim ToolTip1 As New ToolTip()
+        ToolTip1.SetToolTip(Me.btnCreatePO, getMessage("จัดทำใบสั่งซื้อ ข้อมูลที่จำเป็นต้องระบุคือ ราคา และ งบประมาณ"))
+    End Sub
+
+    Private Sub btnCash_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCash.MouseHover
+        Dim ToolTip1 As New ToolTip()
+        ToolTip1.SetToolTip(Me.btnCash, getMessage("จัดซื้อด้วยวิธีจัดซื้อเงินสด"))
+    End Sub
+
+    Private Sub btnCompliment_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCompliment.MouseHover
+        Dim ToolTip1 As New ToolTip()
+        ToolTip1.SetToolTip(Me.btnCompliment, getMessage("ขออภินันทนาการ"))
+    End Sub
+
+    Private Sub btnQuotation_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnQuotation.MouseHover
+        Dim ToolTip1 As New ToolTip()
+        ToolTip1.SetToolTip(Me.btnQuotation, getMessage("จัดซื้อด้วยวิธีการตกลงราคา"))
+    End Sub
+
+    Private Sub btnNoAcq_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNoAcq.MouseHover
+        Dim ToolTip1 As New ToolTip()
+        ToolTip1.SetToolTip(Me.btnNoAcq, getMessage("ไม่จัดซื้อทรัพยากร ต้องระบุเหตุผลในการไม่จัดซื้อ"))
+    End Sub
+
+
+    Private Sub dgvSuggestion_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvSuggestion.MouseDown
+        If e.Button = MouseButtons.Right Then
+            Dim currentMouseOverRow = dgvSuggestion.HitTest(e.Location.X, e.Location.Y).RowIndex
+            With mnResource
+                .Show(dgvSuggestion, e.Location)
+            End With
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The history is for dgvSuggestion.CurrentRow, and rows with an empty ACQBIBID are ignored.
+    ''' </summary>
+    Private Sub mnuHistory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHistory.Click
+        If dgvSuggestion.CurrentRow.Cells("ColACQBIBID").Value.ToString = "" Then Exit Sub
+        Dim sid As String = dgvSuggestion.CurrentRow.Cells("ColACQBIBID").Value.ToString
+        Dim dlg As FrmShowHistory = New FrmShowHistory(2, sid)
+        dlg.ShowDialog()
+    End Sub
+
+    Private Sub btnCheckRepeat_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCheckRepeat.Click
+        If Me.dgvSuggestion.Rows.Count = 0 Then Exit Sub
+        Dim dbe As New Database.DbExecute
+        Try
+            Dim ACQBIBID As String = ""
+            Dim bibid As String = ""
+            ' The ACQBIBID field must hold a number, otherwise CLng throws and the error box below
+            ' is shown. The local ACQBIBID receives the linked bibid, and the check runs only when
+            ' one exists.
+            strSQL = "select bibid from lib_acqbib where acqbibid= " & CLng(Me.ACQBIBID) & ""
+            ACQBIBID = dbe.GetResult(strSQL)
+            If ACQBIBID <> "" Then
+                Me.Cursor = Cursors.WaitCursor
+
+                ' bibid takes the title text of the last UserControl in pnlDetail. Only a UcBook
+                ' is expected here; any other control type makes CType throw into the error
+                ' handler.
+                For Each ctl As Control In Me.pnlDetail.Controls
+                    If TypeOf ctl Is UserControl Then
+                        Dim uc As UcBook = CType(ctl, UcBook)
+                        bibid = uc.txtBookTitle.Text
+                    End If
+                Next
+
+                Dim dlg As New FrmCheckRepeat(Me.ACQBIBID, bibid, ACQBIBID, True, False)
+                If dlg.ShowDialog = Windows.Forms.DialogResult.OK Then
+                    ' This is the same query every reload on this form uses, followed by page 0.
+                    Query_AcqItem("2", "", 0, "", objClass.GetLocationUserID(BelsaVik.Member.Users.UserID), "9999", "9999", "9999", "", "", "9999", "9999")
+                    Load_ACQITEM(0)
+                End If
+
+                Me.Cursor = Cursors.Default
+            Else
+
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 13, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
+    End Sub
+
+    Private Sub tsbRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbRefresh.Click
+        Query_AcqItem("2", "", 0, "", objClass.GetLocationUserID(BelsaVik.Member.Users.UserID), "9999", "9999", "9999", "", "", "9999", "9999")
+        Load_ACQITEM(0)
+    End Sub
+
+    ''' <summary>
+    ''' Returns "300" when upid is empty or the linked budget's status is anything but "1",
+    ''' including no row. Returns "301" only for status "1". After an error it shows the message and
+    ''' returns Nothing.
+    ''' </summary>
+    Private Function CheckBudget(ByVal upid As String) As String ' Unchecked - 300, checked - 301
+        Dim dbExecute As New BelsaVik.Database.DbExecute
+        Dim result As String = ""
+        Dim status As String = ""
+        Try
+            If upid = "" Then
+                result = "300"
+            Else
+                strSQL = "select b.status from lib_acqbudget b,lib_acqunitpolicy uc"
+                strSQL &= " where uc.budgetid=b.budgetid"
+                strSQL &= " and uc.upid=" & CLng(upid) & ""
+                status = dbExecute.GetResult(strSQL)
+                If status <> "1" Then
+                    result = "300"
+                Else
+                    result = "301"
+                End If
+            End If
+            Return result
+        Catch ex As Exception
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 14, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Function
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Any failure, including a non-numeric acqitemid, yields "" rather than an exception.
+    ''' </summary>
+    Private Function GetUPID(ByVal acqitemid As String) As String
+        Dim upid As String = ""
+        Dim dbe As New Database.DbExecute
+        Try
+            strSQL = "select upid from lib_acqitem where acqitemid=" & CLng(acqitemid) & ""
+            upid = dbe.GetResult(strSQL)
+            Return upid
+        Catch ex As Exception
+            Return ""
+        End Try
+
+    End Function
+
+    Private Sub TabControl1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
+
+
+        ' Every visit to a tab disposes that tab's previous control and builds a fresh one, so the
+        ' page shows current data. Errors are swallowed and can leave the page empty.
+        Select Case Me.TabControl1.SelectedIndex
+            Case 0
+                Query_AcqItem("2", "", 0, "", objClass.GetLocationUserID(BelsaVik.Member.Users.UserID), "9999", "9999", "9999", "", "", "9999", "9999")
+                Load_ACQITEM(0)
+            Case 1      ' สำหรับค้นหาจาก serial ThaiLIS
+
+                ' With UseAcqSerial off, tab 1 falls back to the e-database control in TabPage3
+                ' when UseEDatabase is on, and loads nothing when both are off.
+                If Not Parameters.getParamBool("UseAcqSerial") Then
+                    If Not Parameters.getParamBool("UseEDatabase") Then
+                    Else
+                        Try
+                            If objEDB IsNot Nothing Then
+                                ' The page is cleared before Dispose so it never holds a disposed
+                                ' control.
+                                Me.TabPage3.Controls.Clear()
+                                objEDB.Dispose()
+                            End If
+                            objEDB = New UcEDBSuggestionFromWeb
+                            Me.TabPage3.Controls.Add(objEDB)
+                            objEDB.Dock = DockStyle.Fill
+                        Catch ex As Exception
+
+                        End Try
+                    End If
+
+                Else
+                    Try
+                        If objSerial IsNot Nothing Then
+                            Me.TabPage2.Controls.Clear()
+                            objSerial.Dispose()
+                        End If
+                        objSerial = New UcRegister
+                        Me.TabPage2.Controls.Add(objSerial)
+                        objSerial.Dock = DockStyle.Fill
+                    Catch ex As Exception
+
+                    End Try
+                End If
+
+            Case 2
+                Try
+                    If objEDB IsNot Nothing Then
+                        Me.TabPage3.Controls.Clear()
+                        objEDB.Dispose()
+                    End If
+                    objEDB = New UcEDBSuggestionFromWeb
+                    Me.TabPage3.Controls.Add(objEDB)
+                    objEDB.Dock = DockStyle.Fill
+                Catch ex As Exception
+
+                End Try
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' Returns a 16×16 bitmap filled with transparent colour. The caller owns it.
+    ''' </summary>
+    Private Function createTransparentImage() As Bitmap
+        Dim img As Bitmap
+        Dim g As Graphics
+        Dim trBrush As SolidBrush
+
+        img = New Bitmap(16, 16)
+        g = Graphics.FromImage(img)
+
+        trBrush = DirectCast(Brushes.Transparent, SolidBrush)
+
+        g.FillRectangle(trBrush, 0, 0, 16, 16)
+
+        g.Dispose()
+
+        Return img
+    End Function
+
+    Private Sub tsbMerge_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbMerge.Click
+        Select_ACQITEMIDList()
+        ' With nothing selected only the prompt is shown.
+        If List.Count = 0 Then
+            MessageBox.Show(getMessage("เลือกทรัพยากรที่ต้องการรวม"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            Me.Cursor = Cursors.Default
+        End If
+
+    End Sub
+
+    Private Sub txtPage_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPage.KeyDown
+        Select Case e.KeyCode
+            Case Keys.Enter
+                Me.Cursor = Cursors.WaitCursor
+                ' Pages are zero-based in Load_ACQITEM, so typing 3 and pressing Enter loads index
+                ' 2.
+                Load_ACQITEM(CInt(txtPage.Text) - 1)
+                Me.Cursor = Cursors.Default
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' Lets through control characters 0–31 (Backspace, Enter), digits 48–57 and 127. Every other
+    ''' key is swallowed, so the page box holds only digits.
+    ''' </summary>
+    Private Sub txtPage_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPage.KeyPress
+        Dim asciiValue As Integer = Asc(e.KeyChar)
+
+        If asciiValue >= 0 AndAlso asciiValue <= 31 Then
+            Exit Sub
+        End If
+
+        If asciiValue >= 48 AndAlso asciiValue <= 57 Then
+            Exit Sub
+        End If
+
+        If asciiValue = 127 Then
+            Exit Sub
+        End If
+
+        e.Handled = True
+    End Sub
+
+
+    ''' <summary>
+    ''' The date range pickers are usable only while ckDate is checked.
+    ''' </summary>
+    Private Sub ckDate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckDate.CheckedChanged
+        If Me.ckDate.Checked = True Then
+            Me.dtpFrom.Enabled = True
+            Me.dtpTo.Enabled = True
+        Else
+            Me.dtpFrom.Enabled = False
+            Me.dtpTo.Enabled = False
+        End If
+    End Sub
+
+    Private Sub btnFast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFast.Click
+
+        Select_ACQITEMIDBudgetList()
+        Select_ACQITEMIDList()
+        Select_ACQITEMIDPriceList()
+
+        ' The merged purchase record needs items, prices and budgets. Any empty list ends the
+        ' click silently.
+        If List.Count = 0 Then
+            Exit Sub
+        End If
+
+        If PriceList.Count = 0 Then
+            Exit Sub
+        End If
+
+        If BudgetList.Count = 0 Then
+            Exit Sub
+        End If
+
+        SGIDList = ""
+
+        ' The selected ids are joined with commas and the trailing comma is cut off, so
+        ' {"12","15"} becomes "12,15" for the IN list.
+        For Each Str As String In List
+            SGIDList += Str.ToString + ","
+        Next
+
+        SGIDList = Mid(SGIDList, 1, Len(SGIDList) - 1)
+
+        ' When IsHandled reports the items as already handled, the click ends without any message.
+        If Not objClass.IsHandled(SGIDList, "2") Then
+            If MessageBox.Show(getMessage("ยืนยันการนำทรัพยากรไปบันทึกประวัติการจัดซื้อหรือไม่"), "", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
+                strSQL = ""
+                ' Only rows still at processid 2 are collected, and DISTINCT leaves one acqbibid
+                ' per bib even when several selected items share it.
+                strSQL = "select distinct acqbibid from lib_acqitem where acqitemid in (" & SGIDList & ") and processid=2"
+                Dim acq_rows As New DataTable
+                Dim dbexec As New BelsaVik.Database.DbExecute
+                acq_rows = dbexec.GetRows(strSQL)
+                Dim ListBibid As New ArrayList
+                For Each dr As DataRow In acq_rows.Rows
+                    ListBibid.Add(dr("acqbibid").ToString)
+                Next
+
+                ' The handle taken on these bibs is released on both OK and cancel. The list is
+                ' reloaded only when the dialog returns OK and the release succeeds.
+                If objClass.saveAcqHandle(ListBibid) Then
+                    Dim dd As New DlgAddAcqHistory(SGIDList)
+                    Dim result As DialogResult = dd.ShowDialog()
+
+                    If result = Windows.Forms.DialogResult.OK Then
+                        If objClass.deleteAcqHandle(ListBibid) Then
+                            Query_AcqItem("2", "", 0, "", objClass.GetLocationUserID(BelsaVik.Member.Users.UserID), "9999", "9999", "9999", "", "", "9999", "9999")
+                            Load_ACQITEM(0)
+                        End If
+                    Else
+                        objClass.deleteAcqHandle(ListBibid)
+                    End If
+                End If
+
+            Else
+                Exit Sub
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' editmode is set before the empty-grid check, so it is true even when nothing can be edited.
+    ''' </summary>
+    Private Sub tsbEditDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbEditDetail.Click
+        editmode = True
+        If dgvSuggestion.Rows.Count = 0 Then
+            Exit Sub
+        End If
+
+        btnSelectUser.Enabled = True
+        btnSelectBudget.Enabled = True
+        tabSave.Enabled = True
+
+        SplitContainer1.Panel2Collapsed = False
+        ' The controls are cleared in Edit mode before Load_Detail fills them from the current
+        ' item.
+        ClearControl(GlobalVar.EditMode.Edit)
+        Load_Detail()
+    End Sub
+
+    Private Sub tsbSort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbSort.Click
+        ' The current order seeds the dialog. It is replaced only on OK, and the list then reloads
+        ' from page 0.
+        Dim dlg As New DlgSort(Me._order)
+        If dlg.ShowDialog = Windows.Forms.DialogResult.OK Then
+            Me._order = dlg.Order
+            Query_AcqItem("2", "", 0, "", objClass.GetLocationUserID(BelsaVik.Member.Users.UserID), "9999", "9999", "9999", "", "", "9999", "9999")
+            Load_ACQITEM(0)
+        End If
+
+    End Sub
+
+
+    ''' <summary>
+    ''' Values 1, 4 and 3/5/6/7 pick the book, map and computer-file editors. Any other value leaves
+    ''' the panel as it is.
+    ''' </summary>
+    Private Sub cmbMatType_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbMatType.SelectionChangeCommitted
+
+        Select Case CInt(Me.cmbMatType.SelectedValue.ToString)
+            Case 1
+                Try
+                    If objBook IsNot Nothing Then
+                        Me.pnlDetail.Controls.Clear()
+                        objBook.Dispose()
+                    End If
+                    objBook = New UcBook("new")
+                    ' The panel takes the editor's designed size before the editor is docked to
+                    ' fill it.
+                    Me.pnlDetail.Size = objBook.Size
+                    Me.pnlDetail.Controls.Add(objBook)
+                    objBook.Dock = DockStyle.Fill
+                Catch ex As Exception
+
+                End Try
+
+            Case 4  'แผนที่
+                Try
+                    ' The map case clears the panel even when no map editor existed yet.
+                    Me.pnlDetail.Controls.Clear()
+                    If objMap IsNot Nothing Then
+                        Me.pnlDetail.Controls.Clear()
+                        objMap.Dispose()
+                    End If
+                    objMap = New UcMap("new")
+                    Me.pnlDetail.Size = objMap.Size
+                    Me.pnlDetail.Controls.Add(objMap)
+                    objMap.Dock = DockStyle.Fill
+                Catch ex As Exception
+
+                End Try
+            Case 3, 5, 6, 7     'เทปฟังก์ก, เทปฟังภาพ,แผ่นซีดี, สื่ออิเล็กทรอนิกส์
+                Try
+                    If objComputer IsNot Nothing Then
+                        Me.pnlDetail.Controls.Clear()
+                        objComputer.Dispose()
+                    End If
+                    objComputer = New UcComputerFile("new")
+                    Me.pnlDetail.Size = objComputer.Size
+                    Me.pnlDetail.Controls.Add(objComputer)
+                    objComputer.Dock = DockStyle.Fill
+                Catch ex As Exception
+
+                End Try
+
+        End Select
+
+    End Sub
+
+
+    Private Sub tsbNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbNew.Click
+        ' Only users whose position allows suggestions may add one. Everyone else gets the
+        ' message.
+        Dim isSuggest As Boolean = objPolicy.GetPosSuggestByOfficerid(BelsaVik.Member.Users.UserID)
+        If isSuggest Then
+            Dim dlg As New DlgAddSuggestion(DlgAddSuggestion.EditMode.add, "")
+            If dlg.ShowDialog = Windows.Forms.DialogResult.OK Then
+                Query_AcqItem("2", "", 0, "", objClass.GetLocationUserID(BelsaVik.Member.Users.UserID), "9999", "9999", "9999", "", "", "9999", "9999")
+                Load_ACQITEM(0)
+            End If
+        Else
+            MessageBox.Show(getMessage("คุณไม่มีสิทธิ์ในการเสนอหรือแนะนำรายการทรัพยากร vbCrLf โปรดติดต่อผู้ดูแลระบบ"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End If
+
+    End Sub
+
+    Private Sub tsbBookFair_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbBookFair.Click
+        Dim dlg As New DlgAddBookFair(DlgAddBookFair.EditMode.add, "", "", 1)
+        If dlg.ShowDialog = Windows.Forms.DialogResult.OK Then
+            Query_AcqItem("2", "", 0, "", objClass.GetLocationUserID(BelsaVik.Member.Users.UserID), "9999", "9999", "9999", "", "", "9999", "9999")
+            Load_ACQITEM(0)
+        End If
+    End Sub
+
+End Class

@@ -1,0 +1,1541 @@
+Partial Class FrmSelectAcq
+    Inherits BelsaVik._inheritForm
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmSelectAcq))
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle7 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle8 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle9 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle10 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle11 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle12 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle13 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle14 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle15 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle16 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle17 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.SplitContainer1 = New System.Windows.Forms.SplitContainer()
+        Me.grbDgv = New System.Windows.Forms.GroupBox()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.ckbAll = New System.Windows.Forms.CheckBox()
+        Me.dgvSuggestion = New System.Windows.Forms.DataGridView()
+        Me.ColCheck = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.ColNo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColPRIO = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColACQBIBID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColACQITEMID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColPic = New System.Windows.Forms.DataGridViewImageColumn()
+        Me.ColRepeatNote = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColComplete = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColCompleteComment = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColitemTitle = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColISBN = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColVDNAME = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColYEAR = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColEDITION = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Colquantity = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColPRICE = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Coldiscount = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Colnetprice = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Colusersuggest = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Colunitname = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Colexpand = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Colupid = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Collocationid = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Colpatronid = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.tsbControl = New System.Windows.Forms.ToolStrip()
+        Me.tsbSearch = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.tsbNew = New System.Windows.Forms.ToolStripButton()
+        Me.tsbEditDetail = New System.Windows.Forms.ToolStripButton()
+        Me.tsbDelete = New System.Windows.Forms.ToolStripButton()
+        Me.tsbPrint = New System.Windows.Forms.ToolStripButton()
+        Me.tsbImport = New System.Windows.Forms.ToolStripButton()
+        Me.tsbExport = New System.Windows.Forms.ToolStripButton()
+        Me.tsbRefresh = New System.Windows.Forms.ToolStripButton()
+        Me.tsbCheckBudget = New System.Windows.Forms.ToolStripButton()
+        Me.tsbBookFair = New System.Windows.Forms.ToolStripButton()
+        Me.tsbMerge = New System.Windows.Forms.ToolStripButton()
+        Me.tsbSort = New System.Windows.Forms.ToolStripButton()
+        Me.pnNav = New System.Windows.Forms.Panel()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.TableLayoutPanel2 = New System.Windows.Forms.TableLayoutPanel()
+        Me.ToolStrip2 = New System.Windows.Forms.ToolStrip()
+        Me.btnLast = New System.Windows.Forms.ToolStripButton()
+        Me.btnNext = New System.Windows.Forms.ToolStripButton()
+        Me.lblAllpage = New System.Windows.Forms.ToolStripLabel()
+        Me.txtPage = New System.Windows.Forms.ToolStripTextBox()
+        Me.btnPrev = New System.Windows.Forms.ToolStripButton()
+        Me.btnFirst = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripLabel2 = New System.Windows.Forms.ToolStripLabel()
+        Me.cmbListNum = New System.Windows.Forms.ToolStripComboBox()
+        Me.ToolStripLabel3 = New System.Windows.Forms.ToolStripLabel()
+        Me.pnSave = New System.Windows.Forms.Panel()
+        Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
+        Me.btnCreatePO = New System.Windows.Forms.Button()
+        Me.btnCompliment = New System.Windows.Forms.Button()
+        Me.btnQuotation = New System.Windows.Forms.Button()
+        Me.btnCash = New System.Windows.Forms.Button()
+        Me.btnNoAcq = New System.Windows.Forms.Button()
+        Me.btnFast = New System.Windows.Forms.Button()
+        Me.pnSplit = New System.Windows.Forms.Panel()
+        Me.lblSplit = New System.Windows.Forms.Label()
+        Me.imgLst = New System.Windows.Forms.ImageList(Me.components)
+        Me.grbResource = New System.Windows.Forms.GroupBox()
+        Me.pnAll = New System.Windows.Forms.Panel()
+        Me.pnUserBudget = New System.Windows.Forms.Panel()
+        Me.GroupBox3 = New System.Windows.Forms.GroupBox()
+        Me.TableLayoutPanel5 = New System.Windows.Forms.TableLayoutPanel()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Label49 = New System.Windows.Forms.Label()
+        Me.txtBAmount = New System.Windows.Forms.TextBox()
+        Me.txtBBalance = New System.Windows.Forms.TextBox()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.txtBBalanceTemp = New System.Windows.Forms.TextBox()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.txtBName = New System.Windows.Forms.TextBox()
+        Me.cmbBudget = New System.Windows.Forms.ComboBox()
+        Me.txtBCode = New System.Windows.Forms.TextBox()
+        Me.btnSelectBudget = New System.Windows.Forms.Button()
+        Me.GroupBox4 = New System.Windows.Forms.GroupBox()
+        Me.TableLayoutPanel6 = New System.Windows.Forms.TableLayoutPanel()
+        Me.txtApprover = New System.Windows.Forms.TextBox()
+        Me.btnSelectUser = New System.Windows.Forms.Button()
+        Me.Label12 = New System.Windows.Forms.Label()
+        Me.Label19 = New System.Windows.Forms.Label()
+        Me.Label9 = New System.Windows.Forms.Label()
+        Me.txtSuggestDate = New System.Windows.Forms.TextBox()
+        Me.txtEmail = New System.Windows.Forms.TextBox()
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.TableLayoutPanel3 = New System.Windows.Forms.TableLayoutPanel()
+        Me.btnCheckRepeat = New System.Windows.Forms.Button()
+        Me.txtRepeat = New System.Windows.Forms.TextBox()
+        Me.pnBook = New System.Windows.Forms.Panel()
+        Me.pnlDetail = New System.Windows.Forms.Panel()
+        Me.pnType = New System.Windows.Forms.Panel()
+        Me.TableLayoutPanel11 = New System.Windows.Forms.TableLayoutPanel()
+        Me.lblBookType = New System.Windows.Forms.Label()
+        Me.cmbMatType = New System.Windows.Forms.ComboBox()
+        Me.Label14 = New System.Windows.Forms.Label()
+        Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
+        Me.tabSave = New System.Windows.Forms.ToolStripButton()
+        Me.tsbEdit = New System.Windows.Forms.ToolStripButton()
+        Me.tsbclear = New System.Windows.Forms.ToolStripButton()
+        Me.pnSuggestionSelectAcq = New System.Windows.Forms.Panel()
+        Me.TabControl1 = New System.Windows.Forms.TabControl()
+        Me.TabPage1 = New System.Windows.Forms.TabPage()
+        Me.pnCondition1 = New System.Windows.Forms.Panel()
+        Me.GroupBox2 = New System.Windows.Forms.GroupBox()
+        Me.TableLayoutPanel19 = New System.Windows.Forms.TableLayoutPanel()
+        Me.Label52 = New System.Windows.Forms.Label()
+        Me.Label46 = New System.Windows.Forms.Label()
+        Me.cmblocation = New System.Windows.Forms.ComboBox()
+        Me.cmbSearchBudget = New System.Windows.Forms.ComboBox()
+        Me.Label17 = New System.Windows.Forms.Label()
+        Me.cmbPatron = New System.Windows.Forms.ComboBox()
+        Me.lblSGDate = New System.Windows.Forms.Label()
+        Me.FlowLayoutPanel1 = New System.Windows.Forms.FlowLayoutPanel()
+        Me.ckDate = New System.Windows.Forms.CheckBox()
+        Me.dtpFrom = New System.Windows.Forms.DateTimePicker()
+        Me.Label23 = New System.Windows.Forms.Label()
+        Me.dtpTo = New System.Windows.Forms.DateTimePicker()
+        Me.Label15 = New System.Windows.Forms.Label()
+        Me.txtSearch = New System.Windows.Forms.TextBox()
+        Me.cmbSearchType = New System.Windows.Forms.ComboBox()
+        Me.lblSearchPrio = New System.Windows.Forms.Label()
+        Me.Label18 = New System.Windows.Forms.Label()
+        Me.cmbSearchPriority = New System.Windows.Forms.ComboBox()
+        Me.cmbCycle = New System.Windows.Forms.ComboBox()
+        Me.btnSearch = New System.Windows.Forms.Button()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.cmbOfficer = New System.Windows.Forms.ComboBox()
+        Me.TabPage2 = New System.Windows.Forms.TabPage()
+        Me.TabPage3 = New System.Windows.Forms.TabPage()
+        Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
+        Me.mnResource = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.mnuHistory = New System.Windows.Forms.ToolStripMenuItem()
+        Me.DataGridViewTextBoxColumn1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn3 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn4 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn5 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn6 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn7 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn8 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn9 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn10 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn11 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn12 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn13 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn14 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn15 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn16 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn17 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn18 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn19 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn20 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.pnlBackground.SuspendLayout()
+        CType(Me.SplitContainer1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SplitContainer1.Panel1.SuspendLayout()
+        Me.SplitContainer1.Panel2.SuspendLayout()
+        Me.SplitContainer1.SuspendLayout()
+        Me.grbDgv.SuspendLayout()
+        Me.Panel2.SuspendLayout()
+        CType(Me.dgvSuggestion, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.tsbControl.SuspendLayout()
+        Me.pnNav.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        Me.TableLayoutPanel2.SuspendLayout()
+        Me.ToolStrip2.SuspendLayout()
+        Me.pnSave.SuspendLayout()
+        Me.TableLayoutPanel1.SuspendLayout()
+        Me.pnSplit.SuspendLayout()
+        Me.grbResource.SuspendLayout()
+        Me.pnAll.SuspendLayout()
+        Me.pnUserBudget.SuspendLayout()
+        Me.GroupBox3.SuspendLayout()
+        Me.TableLayoutPanel5.SuspendLayout()
+        Me.GroupBox4.SuspendLayout()
+        Me.TableLayoutPanel6.SuspendLayout()
+        Me.GroupBox1.SuspendLayout()
+        Me.TableLayoutPanel3.SuspendLayout()
+        Me.pnBook.SuspendLayout()
+        Me.pnType.SuspendLayout()
+        Me.TableLayoutPanel11.SuspendLayout()
+        Me.ToolStrip1.SuspendLayout()
+        Me.pnSuggestionSelectAcq.SuspendLayout()
+        Me.TabControl1.SuspendLayout()
+        Me.TabPage1.SuspendLayout()
+        Me.pnCondition1.SuspendLayout()
+        Me.GroupBox2.SuspendLayout()
+        Me.TableLayoutPanel19.SuspendLayout()
+        Me.FlowLayoutPanel1.SuspendLayout()
+        Me.mnResource.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'pnlBackground
+        '
+        Me.pnlBackground.Controls.Add(Me.pnSuggestionSelectAcq)
+        resources.ApplyResources(Me.pnlBackground, "pnlBackground")
+        '
+        'lblTitle
+        '
+        resources.ApplyResources(Me.lblTitle, "lblTitle")
+        '
+        'SplitContainer1
+        '
+        resources.ApplyResources(Me.SplitContainer1, "SplitContainer1")
+        Me.SplitContainer1.Name = "SplitContainer1"
+        '
+        'SplitContainer1.Panel1
+        '
+        Me.SplitContainer1.Panel1.Controls.Add(Me.grbDgv)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.pnSplit)
+        '
+        'SplitContainer1.Panel2
+        '
+        Me.SplitContainer1.Panel2.Controls.Add(Me.grbResource)
+        '
+        'grbDgv
+        '
+        Me.grbDgv.Controls.Add(Me.Panel2)
+        Me.grbDgv.Controls.Add(Me.tsbControl)
+        Me.grbDgv.Controls.Add(Me.pnNav)
+        Me.grbDgv.Controls.Add(Me.pnSave)
+        resources.ApplyResources(Me.grbDgv, "grbDgv")
+        Me.grbDgv.Name = "grbDgv"
+        Me.grbDgv.TabStop = False
+        '
+        'Panel2
+        '
+        Me.Panel2.Controls.Add(Me.ckbAll)
+        Me.Panel2.Controls.Add(Me.dgvSuggestion)
+        resources.ApplyResources(Me.Panel2, "Panel2")
+        Me.Panel2.Name = "Panel2"
+        '
+        'ckbAll
+        '
+        resources.ApplyResources(Me.ckbAll, "ckbAll")
+        Me.ckbAll.Name = "ckbAll"
+        Me.ckbAll.UseVisualStyleBackColor = True
+        '
+        'dgvSuggestion
+        '
+        Me.dgvSuggestion.AllowUserToAddRows = False
+        Me.dgvSuggestion.AllowUserToDeleteRows = False
+        Me.dgvSuggestion.AllowUserToResizeRows = False
+        DataGridViewCellStyle1.BackColor = System.Drawing.Color.AliceBlue
+        Me.dgvSuggestion.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.dgvSuggestion.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.DisplayedCells
+        Me.dgvSuggestion.BackgroundColor = System.Drawing.Color.White
+        DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle2.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle2.Font = New System.Drawing.Font("Tahoma", 9.75!)
+        DataGridViewCellStyle2.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgvSuggestion.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle2
+        Me.dgvSuggestion.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgvSuggestion.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ColCheck, Me.ColNo, Me.ColPRIO, Me.ColACQBIBID, Me.ColACQITEMID, Me.ColPic, Me.ColRepeatNote, Me.ColComplete, Me.ColCompleteComment, Me.ColitemTitle, Me.ColISBN, Me.ColVDNAME, Me.ColYEAR, Me.ColEDITION, Me.Colquantity, Me.ColPRICE, Me.Coldiscount, Me.Colnetprice, Me.Colusersuggest, Me.Colunitname, Me.Colexpand, Me.Colupid, Me.Collocationid, Me.Colpatronid})
+        resources.ApplyResources(Me.dgvSuggestion, "dgvSuggestion")
+        Me.dgvSuggestion.MultiSelect = False
+        Me.dgvSuggestion.Name = "dgvSuggestion"
+        Me.dgvSuggestion.ReadOnly = True
+        Me.dgvSuggestion.RowHeadersVisible = False
+        DataGridViewCellStyle3.BackColor = System.Drawing.Color.White
+        Me.dgvSuggestion.RowsDefaultCellStyle = DataGridViewCellStyle3
+        Me.dgvSuggestion.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        '
+        'ColCheck
+        '
+        Me.ColCheck.Frozen = True
+        resources.ApplyResources(Me.ColCheck, "ColCheck")
+        Me.ColCheck.Name = "ColCheck"
+        Me.ColCheck.ReadOnly = True
+        '
+        'ColNo
+        '
+        Me.ColNo.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
+        DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopRight
+        Me.ColNo.DefaultCellStyle = DataGridViewCellStyle4
+        resources.ApplyResources(Me.ColNo, "ColNo")
+        Me.ColNo.Name = "ColNo"
+        Me.ColNo.ReadOnly = True
+        '
+        'ColPRIO
+        '
+        Me.ColPRIO.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.ColPRIO.DataPropertyName = "PRIONAME"
+        resources.ApplyResources(Me.ColPRIO, "ColPRIO")
+        Me.ColPRIO.Name = "ColPRIO"
+        Me.ColPRIO.ReadOnly = True
+        '
+        'ColACQBIBID
+        '
+        Me.ColACQBIBID.DataPropertyName = "ACQBIBID"
+        resources.ApplyResources(Me.ColACQBIBID, "ColACQBIBID")
+        Me.ColACQBIBID.Name = "ColACQBIBID"
+        Me.ColACQBIBID.ReadOnly = True
+        '
+        'ColACQITEMID
+        '
+        Me.ColACQITEMID.DataPropertyName = "ACQITEMID"
+        resources.ApplyResources(Me.ColACQITEMID, "ColACQITEMID")
+        Me.ColACQITEMID.Name = "ColACQITEMID"
+        Me.ColACQITEMID.ReadOnly = True
+        '
+        'ColPic
+        '
+        Me.ColPic.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.ColumnHeader
+        Me.ColPic.DataPropertyName = "Complete"
+        resources.ApplyResources(Me.ColPic, "ColPic")
+        Me.ColPic.Name = "ColPic"
+        Me.ColPic.ReadOnly = True
+        '
+        'ColRepeatNote
+        '
+        Me.ColRepeatNote.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.ColRepeatNote.DataPropertyName = "repeatflag"
+        resources.ApplyResources(Me.ColRepeatNote, "ColRepeatNote")
+        Me.ColRepeatNote.Name = "ColRepeatNote"
+        Me.ColRepeatNote.ReadOnly = True
+        '
+        'ColComplete
+        '
+        Me.ColComplete.DataPropertyName = "ToolTip"
+        resources.ApplyResources(Me.ColComplete, "ColComplete")
+        Me.ColComplete.Name = "ColComplete"
+        Me.ColComplete.ReadOnly = True
+        '
+        'ColCompleteComment
+        '
+        Me.ColCompleteComment.DataPropertyName = "CompleteComment"
+        resources.ApplyResources(Me.ColCompleteComment, "ColCompleteComment")
+        Me.ColCompleteComment.Name = "ColCompleteComment"
+        Me.ColCompleteComment.ReadOnly = True
+        '
+        'ColitemTitle
+        '
+        Me.ColitemTitle.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.ColitemTitle.DataPropertyName = "itemTitle"
+        resources.ApplyResources(Me.ColitemTitle, "ColitemTitle")
+        Me.ColitemTitle.Name = "ColitemTitle"
+        Me.ColitemTitle.ReadOnly = True
+        '
+        'ColISBN
+        '
+        Me.ColISBN.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.ColISBN.DataPropertyName = "ISBN"
+        resources.ApplyResources(Me.ColISBN, "ColISBN")
+        Me.ColISBN.Name = "ColISBN"
+        Me.ColISBN.ReadOnly = True
+        '
+        'ColVDNAME
+        '
+        Me.ColVDNAME.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.ColVDNAME.DataPropertyName = "PUBLISHER"
+        resources.ApplyResources(Me.ColVDNAME, "ColVDNAME")
+        Me.ColVDNAME.Name = "ColVDNAME"
+        Me.ColVDNAME.ReadOnly = True
+        '
+        'ColYEAR
+        '
+        Me.ColYEAR.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.ColYEAR.DataPropertyName = "YEAR"
+        DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopRight
+        Me.ColYEAR.DefaultCellStyle = DataGridViewCellStyle5
+        resources.ApplyResources(Me.ColYEAR, "ColYEAR")
+        Me.ColYEAR.Name = "ColYEAR"
+        Me.ColYEAR.ReadOnly = True
+        '
+        'ColEDITION
+        '
+        Me.ColEDITION.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.ColEDITION.DataPropertyName = "EDITION"
+        DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopRight
+        Me.ColEDITION.DefaultCellStyle = DataGridViewCellStyle6
+        resources.ApplyResources(Me.ColEDITION, "ColEDITION")
+        Me.ColEDITION.Name = "ColEDITION"
+        Me.ColEDITION.ReadOnly = True
+        '
+        'Colquantity
+        '
+        Me.Colquantity.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.Colquantity.DataPropertyName = "quantity"
+        DataGridViewCellStyle7.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopRight
+        Me.Colquantity.DefaultCellStyle = DataGridViewCellStyle7
+        resources.ApplyResources(Me.Colquantity, "Colquantity")
+        Me.Colquantity.Name = "Colquantity"
+        Me.Colquantity.ReadOnly = True
+        '
+        'ColPRICE
+        '
+        Me.ColPRICE.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.ColPRICE.DataPropertyName = "PRICE"
+        DataGridViewCellStyle8.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopRight
+        DataGridViewCellStyle8.Format = "N2"
+        DataGridViewCellStyle8.NullValue = Nothing
+        Me.ColPRICE.DefaultCellStyle = DataGridViewCellStyle8
+        resources.ApplyResources(Me.ColPRICE, "ColPRICE")
+        Me.ColPRICE.Name = "ColPRICE"
+        Me.ColPRICE.ReadOnly = True
+        '
+        'Coldiscount
+        '
+        Me.Coldiscount.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        DataGridViewCellStyle9.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopRight
+        Me.Coldiscount.DefaultCellStyle = DataGridViewCellStyle9
+        resources.ApplyResources(Me.Coldiscount, "Coldiscount")
+        Me.Coldiscount.Name = "Coldiscount"
+        Me.Coldiscount.ReadOnly = True
+        '
+        'Colnetprice
+        '
+        Me.Colnetprice.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopRight
+        Me.Colnetprice.DefaultCellStyle = DataGridViewCellStyle10
+        resources.ApplyResources(Me.Colnetprice, "Colnetprice")
+        Me.Colnetprice.Name = "Colnetprice"
+        Me.Colnetprice.ReadOnly = True
+        '
+        'Colusersuggest
+        '
+        Me.Colusersuggest.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        resources.ApplyResources(Me.Colusersuggest, "Colusersuggest")
+        Me.Colusersuggest.Name = "Colusersuggest"
+        Me.Colusersuggest.ReadOnly = True
+        '
+        'Colunitname
+        '
+        Me.Colunitname.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.Colunitname.DataPropertyName = "unitname"
+        resources.ApplyResources(Me.Colunitname, "Colunitname")
+        Me.Colunitname.Name = "Colunitname"
+        Me.Colunitname.ReadOnly = True
+        '
+        'Colexpand
+        '
+        Me.Colexpand.DataPropertyName = "expand"
+        resources.ApplyResources(Me.Colexpand, "Colexpand")
+        Me.Colexpand.Name = "Colexpand"
+        Me.Colexpand.ReadOnly = True
+        '
+        'Colupid
+        '
+        Me.Colupid.DataPropertyName = "upid"
+        resources.ApplyResources(Me.Colupid, "Colupid")
+        Me.Colupid.Name = "Colupid"
+        Me.Colupid.ReadOnly = True
+        '
+        'Collocationid
+        '
+        resources.ApplyResources(Me.Collocationid, "Collocationid")
+        Me.Collocationid.Name = "Collocationid"
+        Me.Collocationid.ReadOnly = True
+        '
+        'Colpatronid
+        '
+        resources.ApplyResources(Me.Colpatronid, "Colpatronid")
+        Me.Colpatronid.Name = "Colpatronid"
+        Me.Colpatronid.ReadOnly = True
+        '
+        'tsbControl
+        '
+        resources.ApplyResources(Me.tsbControl, "tsbControl")
+        Me.tsbControl.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
+        Me.tsbControl.ImageScalingSize = New System.Drawing.Size(24, 24)
+        Me.tsbControl.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbSearch, Me.ToolStripSeparator1, Me.tsbNew, Me.tsbEditDetail, Me.tsbDelete, Me.tsbPrint, Me.tsbImport, Me.tsbExport, Me.tsbRefresh, Me.tsbCheckBudget, Me.tsbBookFair, Me.tsbMerge, Me.tsbSort})
+        Me.tsbControl.Name = "tsbControl"
+        '
+        'tsbSearch
+        '
+        resources.ApplyResources(Me.tsbSearch, "tsbSearch")
+        Me.tsbSearch.ForeColor = System.Drawing.Color.DimGray
+        Me.tsbSearch.Image = My.Resources.Resources.Search32
+        Me.tsbSearch.Name = "tsbSearch"
+        '
+        'ToolStripSeparator1
+        '
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
+        resources.ApplyResources(Me.ToolStripSeparator1, "ToolStripSeparator1")
+        '
+        'tsbNew
+        '
+        resources.ApplyResources(Me.tsbNew, "tsbNew")
+        Me.tsbNew.ForeColor = System.Drawing.Color.DimGray
+        Me.tsbNew.Image = My.Resources.Resources.Add32
+        Me.tsbNew.Name = "tsbNew"
+        '
+        'tsbEditDetail
+        '
+        resources.ApplyResources(Me.tsbEditDetail, "tsbEditDetail")
+        Me.tsbEditDetail.ForeColor = System.Drawing.Color.DimGray
+        Me.tsbEditDetail.Image = My.Resources.Resources.Edit32
+        Me.tsbEditDetail.Name = "tsbEditDetail"
+        '
+        'tsbDelete
+        '
+        Me.tsbDelete.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbDelete.Image = My.Resources.Resources.Delete24x24
+        resources.ApplyResources(Me.tsbDelete, "tsbDelete")
+        Me.tsbDelete.Name = "tsbDelete"
+        '
+        'tsbPrint
+        '
+        Me.tsbPrint.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbPrint.Image = My.Resources.Resources.Print24x24
+        resources.ApplyResources(Me.tsbPrint, "tsbPrint")
+        Me.tsbPrint.Name = "tsbPrint"
+        '
+        'tsbImport
+        '
+        resources.ApplyResources(Me.tsbImport, "tsbImport")
+        Me.tsbImport.ForeColor = System.Drawing.Color.DimGray
+        Me.tsbImport.Image = My.Resources.Resources.Import32
+        Me.tsbImport.Name = "tsbImport"
+        '
+        'tsbExport
+        '
+        resources.ApplyResources(Me.tsbExport, "tsbExport")
+        Me.tsbExport.ForeColor = System.Drawing.Color.DimGray
+        Me.tsbExport.Image = My.Resources.Resources.Export32
+        Me.tsbExport.Name = "tsbExport"
+        '
+        'tsbRefresh
+        '
+        resources.ApplyResources(Me.tsbRefresh, "tsbRefresh")
+        Me.tsbRefresh.ForeColor = System.Drawing.Color.DimGray
+        Me.tsbRefresh.Image = My.Resources.Resources.Refresh32
+        Me.tsbRefresh.Name = "tsbRefresh"
+        '
+        'tsbCheckBudget
+        '
+        Me.tsbCheckBudget.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.tsbCheckBudget.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbCheckBudget.Image = My.Resources.Resources.a_budget_search
+        resources.ApplyResources(Me.tsbCheckBudget, "tsbCheckBudget")
+        Me.tsbCheckBudget.Name = "tsbCheckBudget"
+        '
+        'tsbBookFair
+        '
+        Me.tsbBookFair.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        resources.ApplyResources(Me.tsbBookFair, "tsbBookFair")
+        Me.tsbBookFair.Name = "tsbBookFair"
+        '
+        'tsbMerge
+        '
+        Me.tsbMerge.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        resources.ApplyResources(Me.tsbMerge, "tsbMerge")
+        Me.tsbMerge.Name = "tsbMerge"
+        '
+        'tsbSort
+        '
+        Me.tsbSort.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.tsbSort.ForeColor = System.Drawing.Color.DimGray
+        Me.tsbSort.Image = My.Resources.Resources.Filter32
+        resources.ApplyResources(Me.tsbSort, "tsbSort")
+        Me.tsbSort.Name = "tsbSort"
+        '
+        'pnNav
+        '
+        Me.pnNav.Controls.Add(Me.Panel1)
+        resources.ApplyResources(Me.pnNav, "pnNav")
+        Me.pnNav.Name = "pnNav"
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.TableLayoutPanel2)
+        resources.ApplyResources(Me.Panel1, "Panel1")
+        Me.Panel1.Name = "Panel1"
+        '
+        'TableLayoutPanel2
+        '
+        resources.ApplyResources(Me.TableLayoutPanel2, "TableLayoutPanel2")
+        Me.TableLayoutPanel2.Controls.Add(Me.ToolStrip2, 3, 0)
+        Me.TableLayoutPanel2.Name = "TableLayoutPanel2"
+        '
+        'ToolStrip2
+        '
+        resources.ApplyResources(Me.ToolStrip2, "ToolStrip2")
+        Me.ToolStrip2.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
+        Me.ToolStrip2.ImageScalingSize = New System.Drawing.Size(20, 20)
+        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnLast, Me.btnNext, Me.lblAllpage, Me.txtPage, Me.btnPrev, Me.btnFirst, Me.ToolStripLabel2, Me.cmbListNum, Me.ToolStripLabel3})
+        Me.ToolStrip2.Name = "ToolStrip2"
+        '
+        'btnLast
+        '
+        Me.btnLast.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.btnLast.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.btnLast.Image = My.Resources.Resources.Arrow6
+        resources.ApplyResources(Me.btnLast, "btnLast")
+        Me.btnLast.Name = "btnLast"
+        '
+        'btnNext
+        '
+        Me.btnNext.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.btnNext.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.btnNext.Image = My.Resources.Resources.Arrow4
+        resources.ApplyResources(Me.btnNext, "btnNext")
+        Me.btnNext.Name = "btnNext"
+        '
+        'lblAllpage
+        '
+        Me.lblAllpage.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        resources.ApplyResources(Me.lblAllpage, "lblAllpage")
+        Me.lblAllpage.Name = "lblAllpage"
+        '
+        'txtPage
+        '
+        Me.txtPage.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        resources.ApplyResources(Me.txtPage, "txtPage")
+        Me.txtPage.Name = "txtPage"
+        '
+        'btnPrev
+        '
+        Me.btnPrev.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.btnPrev.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.btnPrev.Image = My.Resources.Resources.Arrow3
+        resources.ApplyResources(Me.btnPrev, "btnPrev")
+        Me.btnPrev.Name = "btnPrev"
+        '
+        'btnFirst
+        '
+        Me.btnFirst.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.btnFirst.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.btnFirst.Image = My.Resources.Resources.Arrow1
+        resources.ApplyResources(Me.btnFirst, "btnFirst")
+        Me.btnFirst.Name = "btnFirst"
+        '
+        'ToolStripLabel2
+        '
+        resources.ApplyResources(Me.ToolStripLabel2, "ToolStripLabel2")
+        Me.ToolStripLabel2.Name = "ToolStripLabel2"
+        '
+        'cmbListNum
+        '
+        resources.ApplyResources(Me.cmbListNum, "cmbListNum")
+        Me.cmbListNum.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbListNum.Items.AddRange(New Object() {resources.GetString("cmbListNum.Items"), resources.GetString("cmbListNum.Items1"), resources.GetString("cmbListNum.Items2"), resources.GetString("cmbListNum.Items3")})
+        Me.cmbListNum.Name = "cmbListNum"
+        '
+        'ToolStripLabel3
+        '
+        resources.ApplyResources(Me.ToolStripLabel3, "ToolStripLabel3")
+        Me.ToolStripLabel3.Name = "ToolStripLabel3"
+        '
+        'pnSave
+        '
+        resources.ApplyResources(Me.pnSave, "pnSave")
+        Me.pnSave.Controls.Add(Me.TableLayoutPanel1)
+        Me.pnSave.Name = "pnSave"
+        '
+        'TableLayoutPanel1
+        '
+        resources.ApplyResources(Me.TableLayoutPanel1, "TableLayoutPanel1")
+        Me.TableLayoutPanel1.Controls.Add(Me.btnCreatePO, 0, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.btnCompliment, 3, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.btnQuotation, 2, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.btnCash, 1, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.btnNoAcq, 5, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.btnFast, 4, 0)
+        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
+        '
+        'btnCreatePO
+        '
+        resources.ApplyResources(Me.btnCreatePO, "btnCreatePO")
+        Me.btnCreatePO.Name = "btnCreatePO"
+        Me.btnCreatePO.UseVisualStyleBackColor = True
+        '
+        'btnCompliment
+        '
+        resources.ApplyResources(Me.btnCompliment, "btnCompliment")
+        Me.btnCompliment.Name = "btnCompliment"
+        Me.btnCompliment.UseVisualStyleBackColor = True
+        '
+        'btnQuotation
+        '
+        resources.ApplyResources(Me.btnQuotation, "btnQuotation")
+        Me.btnQuotation.Name = "btnQuotation"
+        Me.btnQuotation.UseVisualStyleBackColor = True
+        '
+        'btnCash
+        '
+        resources.ApplyResources(Me.btnCash, "btnCash")
+        Me.btnCash.Name = "btnCash"
+        Me.btnCash.UseVisualStyleBackColor = True
+        '
+        'btnNoAcq
+        '
+        resources.ApplyResources(Me.btnNoAcq, "btnNoAcq")
+        Me.btnNoAcq.Name = "btnNoAcq"
+        Me.btnNoAcq.UseVisualStyleBackColor = True
+        '
+        'btnFast
+        '
+        resources.ApplyResources(Me.btnFast, "btnFast")
+        Me.btnFast.Name = "btnFast"
+        Me.btnFast.UseVisualStyleBackColor = True
+        '
+        'pnSplit
+        '
+        Me.pnSplit.Controls.Add(Me.lblSplit)
+        resources.ApplyResources(Me.pnSplit, "pnSplit")
+        Me.pnSplit.Name = "pnSplit"
+        '
+        'lblSplit
+        '
+        resources.ApplyResources(Me.lblSplit, "lblSplit")
+        Me.lblSplit.ImageList = Me.imgLst
+        Me.lblSplit.Name = "lblSplit"
+        '
+        'imgLst
+        '
+        Me.imgLst.ImageStream = CType(resources.GetObject("imgLst.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.imgLst.TransparentColor = System.Drawing.Color.Transparent
+        Me.imgLst.Images.SetKeyName(0, "Hidden32.png")
+        Me.imgLst.Images.SetKeyName(1, "Show32.png")
+        '
+        'grbResource
+        '
+        resources.ApplyResources(Me.grbResource, "grbResource")
+        Me.grbResource.Controls.Add(Me.pnAll)
+        Me.grbResource.Controls.Add(Me.ToolStrip1)
+        Me.grbResource.Name = "grbResource"
+        Me.grbResource.TabStop = False
+        '
+        'pnAll
+        '
+        resources.ApplyResources(Me.pnAll, "pnAll")
+        Me.pnAll.Controls.Add(Me.pnUserBudget)
+        Me.pnAll.Controls.Add(Me.pnBook)
+        Me.pnAll.Controls.Add(Me.pnType)
+        Me.pnAll.Name = "pnAll"
+        '
+        'pnUserBudget
+        '
+        resources.ApplyResources(Me.pnUserBudget, "pnUserBudget")
+        Me.pnUserBudget.Controls.Add(Me.GroupBox3)
+        Me.pnUserBudget.Controls.Add(Me.GroupBox4)
+        Me.pnUserBudget.Controls.Add(Me.GroupBox1)
+        Me.pnUserBudget.Name = "pnUserBudget"
+        '
+        'GroupBox3
+        '
+        resources.ApplyResources(Me.GroupBox3, "GroupBox3")
+        Me.GroupBox3.Controls.Add(Me.TableLayoutPanel5)
+        Me.GroupBox3.Name = "GroupBox3"
+        Me.GroupBox3.TabStop = False
+        '
+        'TableLayoutPanel5
+        '
+        resources.ApplyResources(Me.TableLayoutPanel5, "TableLayoutPanel5")
+        Me.TableLayoutPanel5.Controls.Add(Me.Label1, 0, 0)
+        Me.TableLayoutPanel5.Controls.Add(Me.Label2, 0, 1)
+        Me.TableLayoutPanel5.Controls.Add(Me.Label3, 0, 2)
+        Me.TableLayoutPanel5.Controls.Add(Me.Label49, 0, 3)
+        Me.TableLayoutPanel5.Controls.Add(Me.txtBAmount, 1, 2)
+        Me.TableLayoutPanel5.Controls.Add(Me.txtBBalance, 1, 3)
+        Me.TableLayoutPanel5.Controls.Add(Me.Label4, 2, 2)
+        Me.TableLayoutPanel5.Controls.Add(Me.Label5, 2, 3)
+        Me.TableLayoutPanel5.Controls.Add(Me.txtBBalanceTemp, 1, 4)
+        Me.TableLayoutPanel5.Controls.Add(Me.Label7, 0, 4)
+        Me.TableLayoutPanel5.Controls.Add(Me.Label8, 2, 4)
+        Me.TableLayoutPanel5.Controls.Add(Me.txtBName, 1, 0)
+        Me.TableLayoutPanel5.Controls.Add(Me.cmbBudget, 3, 1)
+        Me.TableLayoutPanel5.Controls.Add(Me.txtBCode, 1, 1)
+        Me.TableLayoutPanel5.Controls.Add(Me.btnSelectBudget, 4, 0)
+        Me.TableLayoutPanel5.Name = "TableLayoutPanel5"
+        '
+        'Label1
+        '
+        resources.ApplyResources(Me.Label1, "Label1")
+        Me.Label1.Name = "Label1"
+        '
+        'Label2
+        '
+        resources.ApplyResources(Me.Label2, "Label2")
+        Me.Label2.Name = "Label2"
+        '
+        'Label3
+        '
+        resources.ApplyResources(Me.Label3, "Label3")
+        Me.Label3.Name = "Label3"
+        '
+        'Label49
+        '
+        resources.ApplyResources(Me.Label49, "Label49")
+        Me.Label49.Name = "Label49"
+        '
+        'txtBAmount
+        '
+        Me.txtBAmount.BackColor = System.Drawing.SystemColors.Control
+        Me.txtBAmount.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        resources.ApplyResources(Me.txtBAmount, "txtBAmount")
+        Me.txtBAmount.Name = "txtBAmount"
+        Me.txtBAmount.ReadOnly = True
+        '
+        'txtBBalance
+        '
+        Me.txtBBalance.BackColor = System.Drawing.SystemColors.Control
+        Me.txtBBalance.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        resources.ApplyResources(Me.txtBBalance, "txtBBalance")
+        Me.txtBBalance.Name = "txtBBalance"
+        Me.txtBBalance.ReadOnly = True
+        '
+        'Label4
+        '
+        resources.ApplyResources(Me.Label4, "Label4")
+        Me.Label4.Name = "Label4"
+        '
+        'Label5
+        '
+        resources.ApplyResources(Me.Label5, "Label5")
+        Me.Label5.Name = "Label5"
+        '
+        'txtBBalanceTemp
+        '
+        Me.txtBBalanceTemp.BackColor = System.Drawing.SystemColors.Control
+        Me.txtBBalanceTemp.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        resources.ApplyResources(Me.txtBBalanceTemp, "txtBBalanceTemp")
+        Me.txtBBalanceTemp.Name = "txtBBalanceTemp"
+        Me.txtBBalanceTemp.ReadOnly = True
+        '
+        'Label7
+        '
+        resources.ApplyResources(Me.Label7, "Label7")
+        Me.Label7.Name = "Label7"
+        '
+        'Label8
+        '
+        resources.ApplyResources(Me.Label8, "Label8")
+        Me.Label8.Name = "Label8"
+        '
+        'txtBName
+        '
+        resources.ApplyResources(Me.txtBName, "txtBName")
+        Me.txtBName.BackColor = System.Drawing.SystemColors.Control
+        Me.txtBName.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TableLayoutPanel5.SetColumnSpan(Me.txtBName, 2)
+        Me.txtBName.Name = "txtBName"
+        Me.txtBName.ReadOnly = True
+        '
+        'cmbBudget
+        '
+        Me.cmbBudget.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.Suggest
+        Me.cmbBudget.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.TableLayoutPanel5.SetColumnSpan(Me.cmbBudget, 2)
+        Me.cmbBudget.FormattingEnabled = True
+        resources.ApplyResources(Me.cmbBudget, "cmbBudget")
+        Me.cmbBudget.Name = "cmbBudget"
+        '
+        'txtBCode
+        '
+        resources.ApplyResources(Me.txtBCode, "txtBCode")
+        Me.txtBCode.BackColor = System.Drawing.SystemColors.Control
+        Me.txtBCode.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TableLayoutPanel5.SetColumnSpan(Me.txtBCode, 2)
+        Me.txtBCode.Name = "txtBCode"
+        Me.txtBCode.ReadOnly = True
+        '
+        'btnSelectBudget
+        '
+        resources.ApplyResources(Me.btnSelectBudget, "btnSelectBudget")
+        Me.btnSelectBudget.Image = My.Resources.Resources.View24
+        Me.btnSelectBudget.Name = "btnSelectBudget"
+        Me.btnSelectBudget.UseVisualStyleBackColor = True
+        '
+        'GroupBox4
+        '
+        resources.ApplyResources(Me.GroupBox4, "GroupBox4")
+        Me.GroupBox4.Controls.Add(Me.TableLayoutPanel6)
+        Me.GroupBox4.Name = "GroupBox4"
+        Me.GroupBox4.TabStop = False
+        '
+        'TableLayoutPanel6
+        '
+        resources.ApplyResources(Me.TableLayoutPanel6, "TableLayoutPanel6")
+        Me.TableLayoutPanel6.Controls.Add(Me.txtApprover, 1, 0)
+        Me.TableLayoutPanel6.Controls.Add(Me.btnSelectUser, 3, 0)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label12, 0, 0)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label19, 0, 2)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label9, 0, 1)
+        Me.TableLayoutPanel6.Controls.Add(Me.txtSuggestDate, 1, 2)
+        Me.TableLayoutPanel6.Controls.Add(Me.txtEmail, 1, 1)
+        Me.TableLayoutPanel6.Name = "TableLayoutPanel6"
+        '
+        'txtApprover
+        '
+        resources.ApplyResources(Me.txtApprover, "txtApprover")
+        Me.txtApprover.BackColor = System.Drawing.SystemColors.Control
+        Me.txtApprover.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtApprover.Name = "txtApprover"
+        Me.txtApprover.ReadOnly = True
+        '
+        'btnSelectUser
+        '
+        resources.ApplyResources(Me.btnSelectUser, "btnSelectUser")
+        Me.btnSelectUser.Image = My.Resources.Resources.View24
+        Me.btnSelectUser.Name = "btnSelectUser"
+        Me.btnSelectUser.UseVisualStyleBackColor = True
+        '
+        'Label12
+        '
+        resources.ApplyResources(Me.Label12, "Label12")
+        Me.Label12.Name = "Label12"
+        '
+        'Label19
+        '
+        resources.ApplyResources(Me.Label19, "Label19")
+        Me.Label19.Name = "Label19"
+        '
+        'Label9
+        '
+        resources.ApplyResources(Me.Label9, "Label9")
+        Me.Label9.Name = "Label9"
+        '
+        'txtSuggestDate
+        '
+        resources.ApplyResources(Me.txtSuggestDate, "txtSuggestDate")
+        Me.txtSuggestDate.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtSuggestDate.Name = "txtSuggestDate"
+        Me.txtSuggestDate.ReadOnly = True
+        '
+        'txtEmail
+        '
+        resources.ApplyResources(Me.txtEmail, "txtEmail")
+        Me.txtEmail.BackColor = System.Drawing.SystemColors.Control
+        Me.txtEmail.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtEmail.Name = "txtEmail"
+        Me.txtEmail.ReadOnly = True
+        '
+        'GroupBox1
+        '
+        resources.ApplyResources(Me.GroupBox1, "GroupBox1")
+        Me.GroupBox1.Controls.Add(Me.TableLayoutPanel3)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.TabStop = False
+        '
+        'TableLayoutPanel3
+        '
+        resources.ApplyResources(Me.TableLayoutPanel3, "TableLayoutPanel3")
+        Me.TableLayoutPanel3.Controls.Add(Me.btnCheckRepeat, 0, 0)
+        Me.TableLayoutPanel3.Controls.Add(Me.txtRepeat, 0, 0)
+        Me.TableLayoutPanel3.Name = "TableLayoutPanel3"
+        '
+        'btnCheckRepeat
+        '
+        Me.btnCheckRepeat.Image = My.Resources.Resources.DuplicateCheck24
+        resources.ApplyResources(Me.btnCheckRepeat, "btnCheckRepeat")
+        Me.btnCheckRepeat.Name = "btnCheckRepeat"
+        Me.ToolTip1.SetToolTip(Me.btnCheckRepeat, resources.GetString("btnCheckRepeat.ToolTip"))
+        Me.btnCheckRepeat.UseVisualStyleBackColor = True
+        '
+        'txtRepeat
+        '
+        resources.ApplyResources(Me.txtRepeat, "txtRepeat")
+        Me.txtRepeat.BackColor = System.Drawing.SystemColors.Control
+        Me.txtRepeat.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtRepeat.Name = "txtRepeat"
+        Me.txtRepeat.ReadOnly = True
+        '
+        'pnBook
+        '
+        resources.ApplyResources(Me.pnBook, "pnBook")
+        Me.pnBook.Controls.Add(Me.pnlDetail)
+        Me.pnBook.Name = "pnBook"
+        '
+        'pnlDetail
+        '
+        resources.ApplyResources(Me.pnlDetail, "pnlDetail")
+        Me.pnlDetail.Name = "pnlDetail"
+        '
+        'pnType
+        '
+        resources.ApplyResources(Me.pnType, "pnType")
+        Me.pnType.Controls.Add(Me.TableLayoutPanel11)
+        Me.pnType.Name = "pnType"
+        '
+        'TableLayoutPanel11
+        '
+        resources.ApplyResources(Me.TableLayoutPanel11, "TableLayoutPanel11")
+        Me.TableLayoutPanel11.Controls.Add(Me.lblBookType, 0, 0)
+        Me.TableLayoutPanel11.Controls.Add(Me.cmbMatType, 1, 0)
+        Me.TableLayoutPanel11.Controls.Add(Me.Label14, 2, 0)
+        Me.TableLayoutPanel11.Name = "TableLayoutPanel11"
+        '
+        'lblBookType
+        '
+        resources.ApplyResources(Me.lblBookType, "lblBookType")
+        Me.lblBookType.Name = "lblBookType"
+        '
+        'cmbMatType
+        '
+        Me.cmbMatType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        resources.ApplyResources(Me.cmbMatType, "cmbMatType")
+        Me.cmbMatType.FormattingEnabled = True
+        Me.cmbMatType.Name = "cmbMatType"
+        '
+        'Label14
+        '
+        resources.ApplyResources(Me.Label14, "Label14")
+        Me.Label14.ForeColor = System.Drawing.Color.Red
+        Me.Label14.Name = "Label14"
+        '
+        'ToolStrip1
+        '
+        Me.ToolStrip1.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
+        Me.ToolStrip1.ImageScalingSize = New System.Drawing.Size(24, 24)
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tabSave, Me.tsbEdit, Me.tsbclear})
+        resources.ApplyResources(Me.ToolStrip1, "ToolStrip1")
+        Me.ToolStrip1.Name = "ToolStrip1"
+        '
+        'tabSave
+        '
+        resources.ApplyResources(Me.tabSave, "tabSave")
+        Me.tabSave.ForeColor = System.Drawing.Color.DimGray
+        Me.tabSave.Image = My.Resources.Resources.Save32
+        Me.tabSave.Name = "tabSave"
+        '
+        'tsbEdit
+        '
+        Me.tsbEdit.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbEdit.Image = My.Resources.Resources.Edit24x24
+        resources.ApplyResources(Me.tsbEdit, "tsbEdit")
+        Me.tsbEdit.Name = "tsbEdit"
+        '
+        'tsbclear
+        '
+        resources.ApplyResources(Me.tsbclear, "tsbclear")
+        Me.tsbclear.ForeColor = System.Drawing.Color.DimGray
+        Me.tsbclear.Image = My.Resources.Resources.Undo32
+        Me.tsbclear.Name = "tsbclear"
+        '
+        'pnSuggestionSelectAcq
+        '
+        Me.pnSuggestionSelectAcq.Controls.Add(Me.TabControl1)
+        resources.ApplyResources(Me.pnSuggestionSelectAcq, "pnSuggestionSelectAcq")
+        Me.pnSuggestionSelectAcq.Name = "pnSuggestionSelectAcq"
+        '
+        'TabControl1
+        '
+        Me.TabControl1.Controls.Add(Me.TabPage1)
+        Me.TabControl1.Controls.Add(Me.TabPage2)
+        Me.TabControl1.Controls.Add(Me.TabPage3)
+        resources.ApplyResources(Me.TabControl1, "TabControl1")
+        Me.TabControl1.Name = "TabControl1"
+        Me.TabControl1.SelectedIndex = 0
+        '
+        'TabPage1
+        '
+        Me.TabPage1.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.TabPage1.Controls.Add(Me.SplitContainer1)
+        Me.TabPage1.Controls.Add(Me.pnCondition1)
+        resources.ApplyResources(Me.TabPage1, "TabPage1")
+        Me.TabPage1.Name = "TabPage1"
+        '
+        'pnCondition1
+        '
+        resources.ApplyResources(Me.pnCondition1, "pnCondition1")
+        Me.pnCondition1.Controls.Add(Me.GroupBox2)
+        Me.pnCondition1.Name = "pnCondition1"
+        '
+        'GroupBox2
+        '
+        resources.ApplyResources(Me.GroupBox2, "GroupBox2")
+        Me.GroupBox2.Controls.Add(Me.TableLayoutPanel19)
+        Me.GroupBox2.Name = "GroupBox2"
+        Me.GroupBox2.TabStop = False
+        '
+        'TableLayoutPanel19
+        '
+        resources.ApplyResources(Me.TableLayoutPanel19, "TableLayoutPanel19")
+        Me.TableLayoutPanel19.Controls.Add(Me.Label52, 0, 0)
+        Me.TableLayoutPanel19.Controls.Add(Me.Label46, 0, 2)
+        Me.TableLayoutPanel19.Controls.Add(Me.cmblocation, 1, 0)
+        Me.TableLayoutPanel19.Controls.Add(Me.cmbSearchBudget, 1, 2)
+        Me.TableLayoutPanel19.Controls.Add(Me.Label17, 0, 4)
+        Me.TableLayoutPanel19.Controls.Add(Me.cmbPatron, 1, 4)
+        Me.TableLayoutPanel19.Controls.Add(Me.lblSGDate, 0, 5)
+        Me.TableLayoutPanel19.Controls.Add(Me.FlowLayoutPanel1, 1, 5)
+        Me.TableLayoutPanel19.Controls.Add(Me.Label15, 0, 6)
+        Me.TableLayoutPanel19.Controls.Add(Me.txtSearch, 2, 6)
+        Me.TableLayoutPanel19.Controls.Add(Me.cmbSearchType, 1, 6)
+        Me.TableLayoutPanel19.Controls.Add(Me.lblSearchPrio, 4, 0)
+        Me.TableLayoutPanel19.Controls.Add(Me.Label18, 4, 2)
+        Me.TableLayoutPanel19.Controls.Add(Me.cmbSearchPriority, 5, 0)
+        Me.TableLayoutPanel19.Controls.Add(Me.cmbCycle, 5, 2)
+        Me.TableLayoutPanel19.Controls.Add(Me.btnSearch, 6, 6)
+        Me.TableLayoutPanel19.Controls.Add(Me.Label6, 4, 4)
+        Me.TableLayoutPanel19.Controls.Add(Me.cmbOfficer, 5, 4)
+        Me.TableLayoutPanel19.Name = "TableLayoutPanel19"
+        '
+        'Label52
+        '
+        resources.ApplyResources(Me.Label52, "Label52")
+        Me.Label52.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Label52.Name = "Label52"
+        '
+        'Label46
+        '
+        resources.ApplyResources(Me.Label46, "Label46")
+        Me.Label46.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Label46.Name = "Label46"
+        '
+        'cmblocation
+        '
+        Me.TableLayoutPanel19.SetColumnSpan(Me.cmblocation, 3)
+        Me.cmblocation.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        resources.ApplyResources(Me.cmblocation, "cmblocation")
+        Me.cmblocation.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.cmblocation.FormattingEnabled = True
+        Me.cmblocation.Name = "cmblocation"
+        Me.cmblocation.TabStop = False
+        '
+        'cmbSearchBudget
+        '
+        Me.TableLayoutPanel19.SetColumnSpan(Me.cmbSearchBudget, 3)
+        Me.cmbSearchBudget.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        resources.ApplyResources(Me.cmbSearchBudget, "cmbSearchBudget")
+        Me.cmbSearchBudget.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.cmbSearchBudget.FormattingEnabled = True
+        Me.cmbSearchBudget.Name = "cmbSearchBudget"
+        '
+        'Label17
+        '
+        resources.ApplyResources(Me.Label17, "Label17")
+        Me.Label17.Name = "Label17"
+        '
+        'cmbPatron
+        '
+        Me.TableLayoutPanel19.SetColumnSpan(Me.cmbPatron, 3)
+        Me.cmbPatron.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        resources.ApplyResources(Me.cmbPatron, "cmbPatron")
+        Me.cmbPatron.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.cmbPatron.FormattingEnabled = True
+        Me.cmbPatron.Name = "cmbPatron"
+        Me.cmbPatron.TabStop = False
+        '
+        'lblSGDate
+        '
+        resources.ApplyResources(Me.lblSGDate, "lblSGDate")
+        Me.lblSGDate.Name = "lblSGDate"
+        '
+        'FlowLayoutPanel1
+        '
+        Me.TableLayoutPanel19.SetColumnSpan(Me.FlowLayoutPanel1, 3)
+        Me.FlowLayoutPanel1.Controls.Add(Me.ckDate)
+        Me.FlowLayoutPanel1.Controls.Add(Me.dtpFrom)
+        Me.FlowLayoutPanel1.Controls.Add(Me.Label23)
+        Me.FlowLayoutPanel1.Controls.Add(Me.dtpTo)
+        resources.ApplyResources(Me.FlowLayoutPanel1, "FlowLayoutPanel1")
+        Me.FlowLayoutPanel1.Name = "FlowLayoutPanel1"
+        '
+        'ckDate
+        '
+        resources.ApplyResources(Me.ckDate, "ckDate")
+        Me.ckDate.Name = "ckDate"
+        Me.ckDate.UseVisualStyleBackColor = True
+        '
+        'dtpFrom
+        '
+        resources.ApplyResources(Me.dtpFrom, "dtpFrom")
+        Me.dtpFrom.Name = "dtpFrom"
+        '
+        'Label23
+        '
+        resources.ApplyResources(Me.Label23, "Label23")
+        Me.Label23.Name = "Label23"
+        '
+        'dtpTo
+        '
+        resources.ApplyResources(Me.dtpTo, "dtpTo")
+        Me.dtpTo.Name = "dtpTo"
+        '
+        'Label15
+        '
+        resources.ApplyResources(Me.Label15, "Label15")
+        Me.Label15.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Label15.Name = "Label15"
+        '
+        'txtSearch
+        '
+        Me.txtSearch.AcceptsReturn = True
+        resources.ApplyResources(Me.txtSearch, "txtSearch")
+        Me.txtSearch.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.txtSearch.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.CustomSource
+        Me.txtSearch.BackColor = System.Drawing.SystemColors.Window
+        Me.TableLayoutPanel19.SetColumnSpan(Me.txtSearch, 4)
+        Me.txtSearch.Name = "txtSearch"
+        '
+        'cmbSearchType
+        '
+        Me.cmbSearchType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        resources.ApplyResources(Me.cmbSearchType, "cmbSearchType")
+        Me.cmbSearchType.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.cmbSearchType.FormattingEnabled = True
+        Me.cmbSearchType.Items.AddRange(New Object() {resources.GetString("cmbSearchType.Items"), resources.GetString("cmbSearchType.Items1"), resources.GetString("cmbSearchType.Items2"), resources.GetString("cmbSearchType.Items3")})
+        Me.cmbSearchType.Name = "cmbSearchType"
+        Me.cmbSearchType.TabStop = False
+        '
+        'lblSearchPrio
+        '
+        resources.ApplyResources(Me.lblSearchPrio, "lblSearchPrio")
+        Me.lblSearchPrio.Name = "lblSearchPrio"
+        '
+        'Label18
+        '
+        resources.ApplyResources(Me.Label18, "Label18")
+        Me.Label18.Name = "Label18"
+        '
+        'cmbSearchPriority
+        '
+        resources.ApplyResources(Me.cmbSearchPriority, "cmbSearchPriority")
+        Me.cmbSearchPriority.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbSearchPriority.FormattingEnabled = True
+        Me.cmbSearchPriority.Name = "cmbSearchPriority"
+        '
+        'cmbCycle
+        '
+        resources.ApplyResources(Me.cmbCycle, "cmbCycle")
+        Me.cmbCycle.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbCycle.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.cmbCycle.FormattingEnabled = True
+        Me.cmbCycle.Name = "cmbCycle"
+        Me.cmbCycle.TabStop = False
+        '
+        'btnSearch
+        '
+        resources.ApplyResources(Me.btnSearch, "btnSearch")
+        Me.btnSearch.Image = My.Resources.Resources.View24
+        Me.btnSearch.Name = "btnSearch"
+        Me.btnSearch.UseVisualStyleBackColor = True
+        '
+        'Label6
+        '
+        resources.ApplyResources(Me.Label6, "Label6")
+        Me.Label6.Name = "Label6"
+        '
+        'cmbOfficer
+        '
+        resources.ApplyResources(Me.cmbOfficer, "cmbOfficer")
+        Me.TableLayoutPanel19.SetColumnSpan(Me.cmbOfficer, 2)
+        Me.cmbOfficer.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbOfficer.FormattingEnabled = True
+        Me.cmbOfficer.Name = "cmbOfficer"
+        '
+        'TabPage2
+        '
+        Me.TabPage2.BackColor = System.Drawing.Color.WhiteSmoke
+        resources.ApplyResources(Me.TabPage2, "TabPage2")
+        Me.TabPage2.Name = "TabPage2"
+        '
+        'TabPage3
+        '
+        Me.TabPage3.BackColor = System.Drawing.Color.WhiteSmoke
+        resources.ApplyResources(Me.TabPage3, "TabPage3")
+        Me.TabPage3.Name = "TabPage3"
+        '
+        'mnResource
+        '
+        resources.ApplyResources(Me.mnResource, "mnResource")
+        Me.mnResource.ImageScalingSize = New System.Drawing.Size(20, 20)
+        Me.mnResource.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHistory})
+        Me.mnResource.Name = "LstViewSearchContextMn"
+        '
+        'mnuHistory
+        '
+        resources.ApplyResources(Me.mnuHistory, "mnuHistory")
+        Me.mnuHistory.Name = "mnuHistory"
+        '
+        'DataGridViewTextBoxColumn1
+        '
+        DataGridViewCellStyle11.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopRight
+        Me.DataGridViewTextBoxColumn1.DefaultCellStyle = DataGridViewCellStyle11
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn1, "DataGridViewTextBoxColumn1")
+        Me.DataGridViewTextBoxColumn1.Name = "DataGridViewTextBoxColumn1"
+        Me.DataGridViewTextBoxColumn1.ReadOnly = True
+        '
+        'DataGridViewTextBoxColumn2
+        '
+        Me.DataGridViewTextBoxColumn2.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.DataGridViewTextBoxColumn2.DataPropertyName = "PRIONAME"
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn2, "DataGridViewTextBoxColumn2")
+        Me.DataGridViewTextBoxColumn2.Name = "DataGridViewTextBoxColumn2"
+        Me.DataGridViewTextBoxColumn2.ReadOnly = True
+        '
+        'DataGridViewTextBoxColumn3
+        '
+        Me.DataGridViewTextBoxColumn3.DataPropertyName = "ACQBIBID"
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn3, "DataGridViewTextBoxColumn3")
+        Me.DataGridViewTextBoxColumn3.Name = "DataGridViewTextBoxColumn3"
+        Me.DataGridViewTextBoxColumn3.ReadOnly = True
+        '
+        'DataGridViewTextBoxColumn4
+        '
+        Me.DataGridViewTextBoxColumn4.DataPropertyName = "ACQITEMID"
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn4, "DataGridViewTextBoxColumn4")
+        Me.DataGridViewTextBoxColumn4.Name = "DataGridViewTextBoxColumn4"
+        Me.DataGridViewTextBoxColumn4.ReadOnly = True
+        '
+        'DataGridViewTextBoxColumn5
+        '
+        Me.DataGridViewTextBoxColumn5.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.DataGridViewTextBoxColumn5.DataPropertyName = "repeatflag"
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn5, "DataGridViewTextBoxColumn5")
+        Me.DataGridViewTextBoxColumn5.Name = "DataGridViewTextBoxColumn5"
+        Me.DataGridViewTextBoxColumn5.ReadOnly = True
+        '
+        'DataGridViewTextBoxColumn6
+        '
+        Me.DataGridViewTextBoxColumn6.DataPropertyName = "ToolTip"
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn6, "DataGridViewTextBoxColumn6")
+        Me.DataGridViewTextBoxColumn6.Name = "DataGridViewTextBoxColumn6"
+        Me.DataGridViewTextBoxColumn6.ReadOnly = True
+        '
+        'DataGridViewTextBoxColumn7
+        '
+        Me.DataGridViewTextBoxColumn7.DataPropertyName = "CompleteComment"
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn7, "DataGridViewTextBoxColumn7")
+        Me.DataGridViewTextBoxColumn7.Name = "DataGridViewTextBoxColumn7"
+        Me.DataGridViewTextBoxColumn7.ReadOnly = True
+        '
+        'DataGridViewTextBoxColumn8
+        '
+        Me.DataGridViewTextBoxColumn8.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.DataGridViewTextBoxColumn8.DataPropertyName = "itemTitle"
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn8, "DataGridViewTextBoxColumn8")
+        Me.DataGridViewTextBoxColumn8.Name = "DataGridViewTextBoxColumn8"
+        Me.DataGridViewTextBoxColumn8.ReadOnly = True
+        '
+        'DataGridViewTextBoxColumn9
+        '
+        Me.DataGridViewTextBoxColumn9.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.DataGridViewTextBoxColumn9.DataPropertyName = "ISBN"
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn9, "DataGridViewTextBoxColumn9")
+        Me.DataGridViewTextBoxColumn9.Name = "DataGridViewTextBoxColumn9"
+        Me.DataGridViewTextBoxColumn9.ReadOnly = True
+        '
+        'DataGridViewTextBoxColumn10
+        '
+        Me.DataGridViewTextBoxColumn10.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.DataGridViewTextBoxColumn10.DataPropertyName = "PUBLISHER"
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn10, "DataGridViewTextBoxColumn10")
+        Me.DataGridViewTextBoxColumn10.Name = "DataGridViewTextBoxColumn10"
+        Me.DataGridViewTextBoxColumn10.ReadOnly = True
+        '
+        'DataGridViewTextBoxColumn11
+        '
+        Me.DataGridViewTextBoxColumn11.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.DataGridViewTextBoxColumn11.DataPropertyName = "YEAR"
+        DataGridViewCellStyle12.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopRight
+        Me.DataGridViewTextBoxColumn11.DefaultCellStyle = DataGridViewCellStyle12
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn11, "DataGridViewTextBoxColumn11")
+        Me.DataGridViewTextBoxColumn11.Name = "DataGridViewTextBoxColumn11"
+        Me.DataGridViewTextBoxColumn11.ReadOnly = True
+        '
+        'DataGridViewTextBoxColumn12
+        '
+        Me.DataGridViewTextBoxColumn12.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.DataGridViewTextBoxColumn12.DataPropertyName = "EDITION"
+        DataGridViewCellStyle13.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopRight
+        Me.DataGridViewTextBoxColumn12.DefaultCellStyle = DataGridViewCellStyle13
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn12, "DataGridViewTextBoxColumn12")
+        Me.DataGridViewTextBoxColumn12.Name = "DataGridViewTextBoxColumn12"
+        Me.DataGridViewTextBoxColumn12.ReadOnly = True
+        '
+        'DataGridViewTextBoxColumn13
+        '
+        Me.DataGridViewTextBoxColumn13.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.DataGridViewTextBoxColumn13.DataPropertyName = "quantity"
+        DataGridViewCellStyle14.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopRight
+        Me.DataGridViewTextBoxColumn13.DefaultCellStyle = DataGridViewCellStyle14
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn13, "DataGridViewTextBoxColumn13")
+        Me.DataGridViewTextBoxColumn13.Name = "DataGridViewTextBoxColumn13"
+        Me.DataGridViewTextBoxColumn13.ReadOnly = True
+        '
+        'DataGridViewTextBoxColumn14
+        '
+        Me.DataGridViewTextBoxColumn14.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.DataGridViewTextBoxColumn14.DataPropertyName = "PRICE"
+        DataGridViewCellStyle15.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopRight
+        DataGridViewCellStyle15.Format = "N2"
+        DataGridViewCellStyle15.NullValue = Nothing
+        Me.DataGridViewTextBoxColumn14.DefaultCellStyle = DataGridViewCellStyle15
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn14, "DataGridViewTextBoxColumn14")
+        Me.DataGridViewTextBoxColumn14.Name = "DataGridViewTextBoxColumn14"
+        Me.DataGridViewTextBoxColumn14.ReadOnly = True
+        '
+        'DataGridViewTextBoxColumn15
+        '
+        Me.DataGridViewTextBoxColumn15.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        DataGridViewCellStyle16.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopRight
+        Me.DataGridViewTextBoxColumn15.DefaultCellStyle = DataGridViewCellStyle16
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn15, "DataGridViewTextBoxColumn15")
+        Me.DataGridViewTextBoxColumn15.Name = "DataGridViewTextBoxColumn15"
+        Me.DataGridViewTextBoxColumn15.ReadOnly = True
+        '
+        'DataGridViewTextBoxColumn16
+        '
+        Me.DataGridViewTextBoxColumn16.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        DataGridViewCellStyle17.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopRight
+        Me.DataGridViewTextBoxColumn16.DefaultCellStyle = DataGridViewCellStyle17
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn16, "DataGridViewTextBoxColumn16")
+        Me.DataGridViewTextBoxColumn16.Name = "DataGridViewTextBoxColumn16"
+        Me.DataGridViewTextBoxColumn16.ReadOnly = True
+        '
+        'DataGridViewTextBoxColumn17
+        '
+        Me.DataGridViewTextBoxColumn17.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.DataGridViewTextBoxColumn17.DataPropertyName = "unitname"
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn17, "DataGridViewTextBoxColumn17")
+        Me.DataGridViewTextBoxColumn17.Name = "DataGridViewTextBoxColumn17"
+        Me.DataGridViewTextBoxColumn17.ReadOnly = True
+        '
+        'DataGridViewTextBoxColumn18
+        '
+        Me.DataGridViewTextBoxColumn18.DataPropertyName = "expand"
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn18, "DataGridViewTextBoxColumn18")
+        Me.DataGridViewTextBoxColumn18.Name = "DataGridViewTextBoxColumn18"
+        Me.DataGridViewTextBoxColumn18.ReadOnly = True
+        '
+        'DataGridViewTextBoxColumn19
+        '
+        Me.DataGridViewTextBoxColumn19.DataPropertyName = "upid"
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn19, "DataGridViewTextBoxColumn19")
+        Me.DataGridViewTextBoxColumn19.Name = "DataGridViewTextBoxColumn19"
+        Me.DataGridViewTextBoxColumn19.ReadOnly = True
+        '
+        'DataGridViewTextBoxColumn20
+        '
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn20, "DataGridViewTextBoxColumn20")
+        Me.DataGridViewTextBoxColumn20.Name = "DataGridViewTextBoxColumn20"
+        Me.DataGridViewTextBoxColumn20.ReadOnly = True
+        '
+        'FrmSelectAcq
+        '
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
+        resources.ApplyResources(Me, "$this")
+        Me.Name = "FrmSelectAcq"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
+        Me.Controls.SetChildIndex(Me.pnlBackground, 0)
+        Me.pnlBackground.ResumeLayout(False)
+        Me.SplitContainer1.Panel1.ResumeLayout(False)
+        Me.SplitContainer1.Panel2.ResumeLayout(False)
+        Me.SplitContainer1.Panel2.PerformLayout()
+        CType(Me.SplitContainer1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.SplitContainer1.ResumeLayout(False)
+        Me.grbDgv.ResumeLayout(False)
+        Me.grbDgv.PerformLayout()
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel2.PerformLayout()
+        CType(Me.dgvSuggestion, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.tsbControl.ResumeLayout(False)
+        Me.tsbControl.PerformLayout()
+        Me.pnNav.ResumeLayout(False)
+        Me.Panel1.ResumeLayout(False)
+        Me.TableLayoutPanel2.ResumeLayout(False)
+        Me.TableLayoutPanel2.PerformLayout()
+        Me.ToolStrip2.ResumeLayout(False)
+        Me.ToolStrip2.PerformLayout()
+        Me.pnSave.ResumeLayout(False)
+        Me.TableLayoutPanel1.ResumeLayout(False)
+        Me.pnSplit.ResumeLayout(False)
+        Me.grbResource.ResumeLayout(False)
+        Me.grbResource.PerformLayout()
+        Me.pnAll.ResumeLayout(False)
+        Me.pnAll.PerformLayout()
+        Me.pnUserBudget.ResumeLayout(False)
+        Me.pnUserBudget.PerformLayout()
+        Me.GroupBox3.ResumeLayout(False)
+        Me.GroupBox3.PerformLayout()
+        Me.TableLayoutPanel5.ResumeLayout(False)
+        Me.TableLayoutPanel5.PerformLayout()
+        Me.GroupBox4.ResumeLayout(False)
+        Me.GroupBox4.PerformLayout()
+        Me.TableLayoutPanel6.ResumeLayout(False)
+        Me.TableLayoutPanel6.PerformLayout()
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        Me.TableLayoutPanel3.ResumeLayout(False)
+        Me.TableLayoutPanel3.PerformLayout()
+        Me.pnBook.ResumeLayout(False)
+        Me.pnBook.PerformLayout()
+        Me.pnType.ResumeLayout(False)
+        Me.pnType.PerformLayout()
+        Me.TableLayoutPanel11.ResumeLayout(False)
+        Me.TableLayoutPanel11.PerformLayout()
+        Me.ToolStrip1.ResumeLayout(False)
+        Me.ToolStrip1.PerformLayout()
+        Me.pnSuggestionSelectAcq.ResumeLayout(False)
+        Me.TabControl1.ResumeLayout(False)
+        Me.TabPage1.ResumeLayout(False)
+        Me.TabPage1.PerformLayout()
+        Me.pnCondition1.ResumeLayout(False)
+        Me.pnCondition1.PerformLayout()
+        Me.GroupBox2.ResumeLayout(False)
+        Me.GroupBox2.PerformLayout()
+        Me.TableLayoutPanel19.ResumeLayout(False)
+        Me.TableLayoutPanel19.PerformLayout()
+        Me.FlowLayoutPanel1.ResumeLayout(False)
+        Me.FlowLayoutPanel1.PerformLayout()
+        Me.mnResource.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+End Class

@@ -1,0 +1,1226 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+<Global.System.ComponentModel.ToolboxItem(false)> _
+Partial Class UcResourceSearch
+    Inherits System.Windows.Forms.UserControl
+
+    'UserControl overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(UcResourceSearch))
+        Dim DataGridViewCellStyle23 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle26 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle27 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle28 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle29 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle30 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle31 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.SplitContainer1 = New System.Windows.Forms.SplitContainer()
+        Me.grbDgv = New System.Windows.Forms.GroupBox()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.ckbAll = New System.Windows.Forms.CheckBox()
+        Me.dgvSuggestion = New System.Windows.Forms.DataGridView()
+        Me.ColCheck = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.ColNo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColPRIO = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColACQBIBID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColACQITEMID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColPic = New System.Windows.Forms.DataGridViewImageColumn()
+        Me.ColRepeatNote = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColComplete = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColCompleteComment = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColitemTitle = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColISBN = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColVDNAME = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColYEAR = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColEDITION = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Colquantity = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColPRICE = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Colunitname = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Colexpand = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Colupid = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Colstatus = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Colprocessid = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColUSERSUGGEST = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.tsbControl = New System.Windows.Forms.ToolStrip()
+        Me.tsbSearch = New System.Windows.Forms.ToolStripButton()
+        Me.tsbDelete = New System.Windows.Forms.ToolStripButton()
+        Me.tsbPrint = New System.Windows.Forms.ToolStripButton()
+        Me.tsbExport = New System.Windows.Forms.ToolStripButton()
+        Me.tsbEditDetail = New System.Windows.Forms.ToolStripButton()
+        Me.pnNav = New System.Windows.Forms.Panel()
+        Me.ToolStrip2 = New System.Windows.Forms.ToolStrip()
+        Me.btnLast = New System.Windows.Forms.ToolStripButton()
+        Me.btnNext = New System.Windows.Forms.ToolStripButton()
+        Me.lblAllpage = New System.Windows.Forms.ToolStripLabel()
+        Me.txtPage = New System.Windows.Forms.ToolStripTextBox()
+        Me.btnPrev = New System.Windows.Forms.ToolStripButton()
+        Me.btnFirst = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripLabel2 = New System.Windows.Forms.ToolStripLabel()
+        Me.cmbListNum = New System.Windows.Forms.ToolStripComboBox()
+        Me.ToolStripLabel3 = New System.Windows.Forms.ToolStripLabel()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.btnMail = New System.Windows.Forms.Button()
+        Me.pnSplit = New System.Windows.Forms.Panel()
+        Me.lblSplit = New System.Windows.Forms.Label()
+        Me.imgLst = New System.Windows.Forms.ImageList(Me.components)
+        Me.grbResource = New System.Windows.Forms.GroupBox()
+        Me.pnAll = New System.Windows.Forms.Panel()
+        Me.pnUserBudget = New System.Windows.Forms.Panel()
+        Me.GroupBox3 = New System.Windows.Forms.GroupBox()
+        Me.TableLayoutPanel5 = New System.Windows.Forms.TableLayoutPanel()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Label49 = New System.Windows.Forms.Label()
+        Me.txtBAmount = New System.Windows.Forms.TextBox()
+        Me.txtBBalance = New System.Windows.Forms.TextBox()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.txtBBalanceTemp = New System.Windows.Forms.TextBox()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.txtBName = New System.Windows.Forms.TextBox()
+        Me.cmbBudget = New System.Windows.Forms.ComboBox()
+        Me.txtBCode = New System.Windows.Forms.TextBox()
+        Me.btnSelectBudget = New System.Windows.Forms.Button()
+        Me.GroupBox4 = New System.Windows.Forms.GroupBox()
+        Me.TableLayoutPanel6 = New System.Windows.Forms.TableLayoutPanel()
+        Me.txtApprover = New System.Windows.Forms.TextBox()
+        Me.Label12 = New System.Windows.Forms.Label()
+        Me.btnSelectUser = New System.Windows.Forms.Button()
+        Me.Label19 = New System.Windows.Forms.Label()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.txtSuggestDate = New System.Windows.Forms.TextBox()
+        Me.txtEmail = New System.Windows.Forms.TextBox()
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.TableLayoutPanel3 = New System.Windows.Forms.TableLayoutPanel()
+        Me.btnCheckRepeat = New System.Windows.Forms.Button()
+        Me.txtRepeat = New System.Windows.Forms.TextBox()
+        Me.pnBook = New System.Windows.Forms.Panel()
+        Me.pnlDetail = New System.Windows.Forms.Panel()
+        Me.pnType = New System.Windows.Forms.Panel()
+        Me.TableLayoutPanel11 = New System.Windows.Forms.TableLayoutPanel()
+        Me.lblBookType = New System.Windows.Forms.Label()
+        Me.cmbMatType = New System.Windows.Forms.ComboBox()
+        Me.Label14 = New System.Windows.Forms.Label()
+        Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
+        Me.tabSave = New System.Windows.Forms.ToolStripButton()
+        Me.tsbEdit = New System.Windows.Forms.ToolStripButton()
+        Me.tsbclear = New System.Windows.Forms.ToolStripButton()
+        Me.pnCondition = New System.Windows.Forms.Panel()
+        Me.GroupBox2 = New System.Windows.Forms.GroupBox()
+        Me.TableLayoutPanel19 = New System.Windows.Forms.TableLayoutPanel()
+        Me.Label52 = New System.Windows.Forms.Label()
+        Me.Label46 = New System.Windows.Forms.Label()
+        Me.cmblocation = New System.Windows.Forms.ComboBox()
+        Me.cmbSearchBudget = New System.Windows.Forms.ComboBox()
+        Me.lblstatus = New System.Windows.Forms.Label()
+        Me.cmbStatus = New System.Windows.Forms.ComboBox()
+        Me.cmbSearchType = New System.Windows.Forms.ComboBox()
+        Me.cmbPatron = New System.Windows.Forms.ComboBox()
+        Me.txtSearch = New System.Windows.Forms.TextBox()
+        Me.Label15 = New System.Windows.Forms.Label()
+        Me.Label18 = New System.Windows.Forms.Label()
+        Me.btnClearSearch = New System.Windows.Forms.Button()
+        Me.cmbCycle = New System.Windows.Forms.ComboBox()
+        Me.Label17 = New System.Windows.Forms.Label()
+        Me.Label47 = New System.Windows.Forms.Label()
+        Me.cmbSPrio = New System.Windows.Forms.ComboBox()
+        Me.btnSearch = New System.Windows.Forms.Button()
+        CType(Me.SplitContainer1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SplitContainer1.Panel1.SuspendLayout()
+        Me.SplitContainer1.Panel2.SuspendLayout()
+        Me.SplitContainer1.SuspendLayout()
+        Me.grbDgv.SuspendLayout()
+        Me.Panel2.SuspendLayout()
+        CType(Me.dgvSuggestion, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.tsbControl.SuspendLayout()
+        Me.pnNav.SuspendLayout()
+        Me.ToolStrip2.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        Me.pnSplit.SuspendLayout()
+        Me.grbResource.SuspendLayout()
+        Me.pnAll.SuspendLayout()
+        Me.pnUserBudget.SuspendLayout()
+        Me.GroupBox3.SuspendLayout()
+        Me.TableLayoutPanel5.SuspendLayout()
+        Me.GroupBox4.SuspendLayout()
+        Me.TableLayoutPanel6.SuspendLayout()
+        Me.GroupBox1.SuspendLayout()
+        Me.TableLayoutPanel3.SuspendLayout()
+        Me.pnBook.SuspendLayout()
+        Me.pnType.SuspendLayout()
+        Me.TableLayoutPanel11.SuspendLayout()
+        Me.ToolStrip1.SuspendLayout()
+        Me.pnCondition.SuspendLayout()
+        Me.GroupBox2.SuspendLayout()
+        Me.TableLayoutPanel19.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'SplitContainer1
+        '
+        resources.ApplyResources(Me.SplitContainer1, "SplitContainer1")
+        Me.SplitContainer1.Name = "SplitContainer1"
+        '
+        'SplitContainer1.Panel1
+        '
+        Me.SplitContainer1.Panel1.Controls.Add(Me.grbDgv)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.pnSplit)
+        '
+        'SplitContainer1.Panel2
+        '
+        Me.SplitContainer1.Panel2.Controls.Add(Me.grbResource)
+        '
+        'grbDgv
+        '
+        Me.grbDgv.Controls.Add(Me.Panel2)
+        Me.grbDgv.Controls.Add(Me.tsbControl)
+        Me.grbDgv.Controls.Add(Me.pnNav)
+        Me.grbDgv.Controls.Add(Me.Panel1)
+        resources.ApplyResources(Me.grbDgv, "grbDgv")
+        Me.grbDgv.Name = "grbDgv"
+        Me.grbDgv.TabStop = False
+        '
+        'Panel2
+        '
+        Me.Panel2.Controls.Add(Me.ckbAll)
+        Me.Panel2.Controls.Add(Me.dgvSuggestion)
+        resources.ApplyResources(Me.Panel2, "Panel2")
+        Me.Panel2.Name = "Panel2"
+        '
+        'ckbAll
+        '
+        resources.ApplyResources(Me.ckbAll, "ckbAll")
+        Me.ckbAll.Name = "ckbAll"
+        Me.ckbAll.UseVisualStyleBackColor = True
+        '
+        'dgvSuggestion
+        '
+        Me.dgvSuggestion.AllowUserToAddRows = False
+        Me.dgvSuggestion.AllowUserToDeleteRows = False
+        Me.dgvSuggestion.AllowUserToOrderColumns = True
+        Me.dgvSuggestion.AllowUserToResizeRows = False
+        DataGridViewCellStyle23.BackColor = System.Drawing.Color.AliceBlue
+        Me.dgvSuggestion.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle23
+        Me.dgvSuggestion.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.DisplayedCells
+        Me.dgvSuggestion.BackgroundColor = System.Drawing.Color.White
+        DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle1.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle1.Font = New System.Drawing.Font("Tahoma", 9.75!)
+        DataGridViewCellStyle1.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle1.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle1.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgvSuggestion.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
+        Me.dgvSuggestion.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgvSuggestion.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ColCheck, Me.ColNo, Me.ColPRIO, Me.ColACQBIBID, Me.ColACQITEMID, Me.ColPic, Me.ColRepeatNote, Me.ColComplete, Me.ColCompleteComment, Me.ColitemTitle, Me.ColISBN, Me.ColVDNAME, Me.ColYEAR, Me.ColEDITION, Me.Colquantity, Me.ColPRICE, Me.Colunitname, Me.Colexpand, Me.Colupid, Me.Colstatus, Me.Colprocessid, Me.ColUSERSUGGEST})
+        resources.ApplyResources(Me.dgvSuggestion, "dgvSuggestion")
+        Me.dgvSuggestion.MultiSelect = False
+        Me.dgvSuggestion.Name = "dgvSuggestion"
+        Me.dgvSuggestion.ReadOnly = True
+        Me.dgvSuggestion.RowHeadersVisible = False
+        DataGridViewCellStyle26.BackColor = System.Drawing.Color.White
+        Me.dgvSuggestion.RowsDefaultCellStyle = DataGridViewCellStyle26
+        Me.dgvSuggestion.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        '
+        'ColCheck
+        '
+        Me.ColCheck.Frozen = True
+        resources.ApplyResources(Me.ColCheck, "ColCheck")
+        Me.ColCheck.Name = "ColCheck"
+        Me.ColCheck.ReadOnly = True
+        '
+        'ColNo
+        '
+        Me.ColNo.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
+        DataGridViewCellStyle27.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopRight
+        Me.ColNo.DefaultCellStyle = DataGridViewCellStyle27
+        resources.ApplyResources(Me.ColNo, "ColNo")
+        Me.ColNo.Name = "ColNo"
+        Me.ColNo.ReadOnly = True
+        '
+        'ColPRIO
+        '
+        Me.ColPRIO.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.ColPRIO.DataPropertyName = "PRIONAME"
+        resources.ApplyResources(Me.ColPRIO, "ColPRIO")
+        Me.ColPRIO.Name = "ColPRIO"
+        Me.ColPRIO.ReadOnly = True
+        '
+        'ColACQBIBID
+        '
+        Me.ColACQBIBID.DataPropertyName = "ACQBIBID"
+        resources.ApplyResources(Me.ColACQBIBID, "ColACQBIBID")
+        Me.ColACQBIBID.Name = "ColACQBIBID"
+        Me.ColACQBIBID.ReadOnly = True
+        '
+        'ColACQITEMID
+        '
+        Me.ColACQITEMID.DataPropertyName = "ACQITEMID"
+        resources.ApplyResources(Me.ColACQITEMID, "ColACQITEMID")
+        Me.ColACQITEMID.Name = "ColACQITEMID"
+        Me.ColACQITEMID.ReadOnly = True
+        '
+        'ColPic
+        '
+        Me.ColPic.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.ColumnHeader
+        Me.ColPic.DataPropertyName = "Complete"
+        resources.ApplyResources(Me.ColPic, "ColPic")
+        Me.ColPic.Name = "ColPic"
+        Me.ColPic.ReadOnly = True
+        '
+        'ColRepeatNote
+        '
+        Me.ColRepeatNote.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.ColRepeatNote.DataPropertyName = "repeatflag"
+        resources.ApplyResources(Me.ColRepeatNote, "ColRepeatNote")
+        Me.ColRepeatNote.Name = "ColRepeatNote"
+        Me.ColRepeatNote.ReadOnly = True
+        '
+        'ColComplete
+        '
+        Me.ColComplete.DataPropertyName = "ToolTip"
+        resources.ApplyResources(Me.ColComplete, "ColComplete")
+        Me.ColComplete.Name = "ColComplete"
+        Me.ColComplete.ReadOnly = True
+        '
+        'ColCompleteComment
+        '
+        Me.ColCompleteComment.DataPropertyName = "CompleteComment"
+        resources.ApplyResources(Me.ColCompleteComment, "ColCompleteComment")
+        Me.ColCompleteComment.Name = "ColCompleteComment"
+        Me.ColCompleteComment.ReadOnly = True
+        '
+        'ColitemTitle
+        '
+        Me.ColitemTitle.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
+        Me.ColitemTitle.DataPropertyName = "itemTitle"
+        resources.ApplyResources(Me.ColitemTitle, "ColitemTitle")
+        Me.ColitemTitle.Name = "ColitemTitle"
+        Me.ColitemTitle.ReadOnly = True
+        '
+        'ColISBN
+        '
+        Me.ColISBN.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.ColISBN.DataPropertyName = "ISBN"
+        resources.ApplyResources(Me.ColISBN, "ColISBN")
+        Me.ColISBN.Name = "ColISBN"
+        Me.ColISBN.ReadOnly = True
+        '
+        'ColVDNAME
+        '
+        Me.ColVDNAME.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.ColVDNAME.DataPropertyName = "PUBLISHER"
+        resources.ApplyResources(Me.ColVDNAME, "ColVDNAME")
+        Me.ColVDNAME.Name = "ColVDNAME"
+        Me.ColVDNAME.ReadOnly = True
+        '
+        'ColYEAR
+        '
+        Me.ColYEAR.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.ColYEAR.DataPropertyName = "YEAR"
+        DataGridViewCellStyle28.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopRight
+        Me.ColYEAR.DefaultCellStyle = DataGridViewCellStyle28
+        resources.ApplyResources(Me.ColYEAR, "ColYEAR")
+        Me.ColYEAR.Name = "ColYEAR"
+        Me.ColYEAR.ReadOnly = True
+        '
+        'ColEDITION
+        '
+        Me.ColEDITION.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.ColEDITION.DataPropertyName = "EDITION"
+        DataGridViewCellStyle29.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopRight
+        Me.ColEDITION.DefaultCellStyle = DataGridViewCellStyle29
+        resources.ApplyResources(Me.ColEDITION, "ColEDITION")
+        Me.ColEDITION.Name = "ColEDITION"
+        Me.ColEDITION.ReadOnly = True
+        '
+        'Colquantity
+        '
+        Me.Colquantity.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.Colquantity.DataPropertyName = "quantity"
+        DataGridViewCellStyle30.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopRight
+        Me.Colquantity.DefaultCellStyle = DataGridViewCellStyle30
+        resources.ApplyResources(Me.Colquantity, "Colquantity")
+        Me.Colquantity.Name = "Colquantity"
+        Me.Colquantity.ReadOnly = True
+        '
+        'ColPRICE
+        '
+        Me.ColPRICE.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.ColPRICE.DataPropertyName = "PRICE"
+        DataGridViewCellStyle31.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopRight
+        DataGridViewCellStyle31.Format = "N2"
+        DataGridViewCellStyle31.NullValue = Nothing
+        Me.ColPRICE.DefaultCellStyle = DataGridViewCellStyle31
+        resources.ApplyResources(Me.ColPRICE, "ColPRICE")
+        Me.ColPRICE.Name = "ColPRICE"
+        Me.ColPRICE.ReadOnly = True
+        '
+        'Colunitname
+        '
+        Me.Colunitname.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.Colunitname.DataPropertyName = "unitname"
+        resources.ApplyResources(Me.Colunitname, "Colunitname")
+        Me.Colunitname.Name = "Colunitname"
+        Me.Colunitname.ReadOnly = True
+        '
+        'Colexpand
+        '
+        Me.Colexpand.DataPropertyName = "expand"
+        resources.ApplyResources(Me.Colexpand, "Colexpand")
+        Me.Colexpand.Name = "Colexpand"
+        Me.Colexpand.ReadOnly = True
+        '
+        'Colupid
+        '
+        Me.Colupid.DataPropertyName = "upid"
+        resources.ApplyResources(Me.Colupid, "Colupid")
+        Me.Colupid.Name = "Colupid"
+        Me.Colupid.ReadOnly = True
+        '
+        'Colstatus
+        '
+        Me.Colstatus.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.DisplayedCells
+        Me.Colstatus.DataPropertyName = "PCSDETAILTHAI"
+        resources.ApplyResources(Me.Colstatus, "Colstatus")
+        Me.Colstatus.Name = "Colstatus"
+        Me.Colstatus.ReadOnly = True
+        '
+        'Colprocessid
+        '
+        Me.Colprocessid.DataPropertyName = "processid"
+        resources.ApplyResources(Me.Colprocessid, "Colprocessid")
+        Me.Colprocessid.Name = "Colprocessid"
+        Me.Colprocessid.ReadOnly = True
+        '
+        'ColUSERSUGGEST
+        '
+        Me.ColUSERSUGGEST.DataPropertyName = "USERSUGGEST"
+        resources.ApplyResources(Me.ColUSERSUGGEST, "ColUSERSUGGEST")
+        Me.ColUSERSUGGEST.Name = "ColUSERSUGGEST"
+        Me.ColUSERSUGGEST.ReadOnly = True
+        '
+        'tsbControl
+        '
+        resources.ApplyResources(Me.tsbControl, "tsbControl")
+        Me.tsbControl.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
+        Me.tsbControl.ImageScalingSize = New System.Drawing.Size(24, 24)
+        Me.tsbControl.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbSearch, Me.tsbDelete, Me.tsbPrint, Me.tsbExport, Me.tsbEditDetail})
+        Me.tsbControl.Name = "tsbControl"
+        '
+        'tsbSearch
+        '
+        Me.tsbSearch.ForeColor = System.Drawing.Color.DimGray
+        Me.tsbSearch.Image = My.Resources.Resources.Search32
+        resources.ApplyResources(Me.tsbSearch, "tsbSearch")
+        Me.tsbSearch.Name = "tsbSearch"
+        '
+        'tsbDelete
+        '
+        Me.tsbDelete.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbDelete.Image = My.Resources.Resources.Delete24x24
+        resources.ApplyResources(Me.tsbDelete, "tsbDelete")
+        Me.tsbDelete.Name = "tsbDelete"
+        '
+        'tsbPrint
+        '
+        Me.tsbPrint.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbPrint.Image = My.Resources.Resources.Print24x24
+        resources.ApplyResources(Me.tsbPrint, "tsbPrint")
+        Me.tsbPrint.Name = "tsbPrint"
+        '
+        'tsbExport
+        '
+        Me.tsbExport.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbExport.Image = My.Resources.Resources.Export24x24
+        resources.ApplyResources(Me.tsbExport, "tsbExport")
+        Me.tsbExport.Name = "tsbExport"
+        '
+        'tsbEditDetail
+        '
+        Me.tsbEditDetail.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbEditDetail.Image = My.Resources.Resources.Edit24x24
+        resources.ApplyResources(Me.tsbEditDetail, "tsbEditDetail")
+        Me.tsbEditDetail.Name = "tsbEditDetail"
+        '
+        'pnNav
+        '
+        Me.pnNav.Controls.Add(Me.ToolStrip2)
+        resources.ApplyResources(Me.pnNav, "pnNav")
+        Me.pnNav.Name = "pnNav"
+        '
+        'ToolStrip2
+        '
+        resources.ApplyResources(Me.ToolStrip2, "ToolStrip2")
+        Me.ToolStrip2.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
+        Me.ToolStrip2.ImageScalingSize = New System.Drawing.Size(20, 20)
+        Me.ToolStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnLast, Me.btnNext, Me.lblAllpage, Me.txtPage, Me.btnPrev, Me.btnFirst, Me.ToolStripLabel2, Me.cmbListNum, Me.ToolStripLabel3})
+        Me.ToolStrip2.Name = "ToolStrip2"
+        '
+        'btnLast
+        '
+        Me.btnLast.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.btnLast.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        resources.ApplyResources(Me.btnLast, "btnLast")
+        Me.btnLast.Image = My.Resources.Resources.Arrow6
+        Me.btnLast.Name = "btnLast"
+        '
+        'btnNext
+        '
+        Me.btnNext.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.btnNext.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        resources.ApplyResources(Me.btnNext, "btnNext")
+        Me.btnNext.Image = My.Resources.Resources.Arrow4
+        Me.btnNext.Name = "btnNext"
+        '
+        'lblAllpage
+        '
+        Me.lblAllpage.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        resources.ApplyResources(Me.lblAllpage, "lblAllpage")
+        Me.lblAllpage.Name = "lblAllpage"
+        '
+        'txtPage
+        '
+        Me.txtPage.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        resources.ApplyResources(Me.txtPage, "txtPage")
+        Me.txtPage.Name = "txtPage"
+        '
+        'btnPrev
+        '
+        Me.btnPrev.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.btnPrev.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        resources.ApplyResources(Me.btnPrev, "btnPrev")
+        Me.btnPrev.Image = My.Resources.Resources.Arrow3
+        Me.btnPrev.Name = "btnPrev"
+        '
+        'btnFirst
+        '
+        Me.btnFirst.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.btnFirst.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        resources.ApplyResources(Me.btnFirst, "btnFirst")
+        Me.btnFirst.Image = My.Resources.Resources.Arrow1
+        Me.btnFirst.Name = "btnFirst"
+        '
+        'ToolStripLabel2
+        '
+        resources.ApplyResources(Me.ToolStripLabel2, "ToolStripLabel2")
+        Me.ToolStripLabel2.Name = "ToolStripLabel2"
+        '
+        'cmbListNum
+        '
+        resources.ApplyResources(Me.cmbListNum, "cmbListNum")
+        Me.cmbListNum.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbListNum.Items.AddRange(New Object() {resources.GetString("cmbListNum.Items"), resources.GetString("cmbListNum.Items1"), resources.GetString("cmbListNum.Items2"), resources.GetString("cmbListNum.Items3")})
+        Me.cmbListNum.Name = "cmbListNum"
+        '
+        'ToolStripLabel3
+        '
+        resources.ApplyResources(Me.ToolStripLabel3, "ToolStripLabel3")
+        Me.ToolStripLabel3.Name = "ToolStripLabel3"
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.btnMail)
+        resources.ApplyResources(Me.Panel1, "Panel1")
+        Me.Panel1.Name = "Panel1"
+        '
+        'btnMail
+        '
+        resources.ApplyResources(Me.btnMail, "btnMail")
+        Me.btnMail.Name = "btnMail"
+        Me.btnMail.UseVisualStyleBackColor = True
+        '
+        'pnSplit
+        '
+        Me.pnSplit.Controls.Add(Me.lblSplit)
+        resources.ApplyResources(Me.pnSplit, "pnSplit")
+        Me.pnSplit.Name = "pnSplit"
+        '
+        'lblSplit
+        '
+        resources.ApplyResources(Me.lblSplit, "lblSplit")
+        Me.lblSplit.ImageList = Me.imgLst
+        Me.lblSplit.Name = "lblSplit"
+        '
+        'imgLst
+        '
+        Me.imgLst.ImageStream = CType(resources.GetObject("imgLst.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.imgLst.TransparentColor = System.Drawing.Color.Transparent
+        Me.imgLst.Images.SetKeyName(0, "Hidden32.png")
+        Me.imgLst.Images.SetKeyName(1, "Show32.png")
+        '
+        'grbResource
+        '
+        resources.ApplyResources(Me.grbResource, "grbResource")
+        Me.grbResource.Controls.Add(Me.pnAll)
+        Me.grbResource.Controls.Add(Me.ToolStrip1)
+        Me.grbResource.Name = "grbResource"
+        Me.grbResource.TabStop = False
+        '
+        'pnAll
+        '
+        resources.ApplyResources(Me.pnAll, "pnAll")
+        Me.pnAll.Controls.Add(Me.pnUserBudget)
+        Me.pnAll.Controls.Add(Me.pnBook)
+        Me.pnAll.Controls.Add(Me.pnType)
+        Me.pnAll.Name = "pnAll"
+        '
+        'pnUserBudget
+        '
+        resources.ApplyResources(Me.pnUserBudget, "pnUserBudget")
+        Me.pnUserBudget.Controls.Add(Me.GroupBox3)
+        Me.pnUserBudget.Controls.Add(Me.GroupBox4)
+        Me.pnUserBudget.Controls.Add(Me.GroupBox1)
+        Me.pnUserBudget.Name = "pnUserBudget"
+        '
+        'GroupBox3
+        '
+        resources.ApplyResources(Me.GroupBox3, "GroupBox3")
+        Me.GroupBox3.Controls.Add(Me.TableLayoutPanel5)
+        Me.GroupBox3.Name = "GroupBox3"
+        Me.GroupBox3.TabStop = False
+        '
+        'TableLayoutPanel5
+        '
+        resources.ApplyResources(Me.TableLayoutPanel5, "TableLayoutPanel5")
+        Me.TableLayoutPanel5.Controls.Add(Me.Label1, 0, 0)
+        Me.TableLayoutPanel5.Controls.Add(Me.Label2, 0, 1)
+        Me.TableLayoutPanel5.Controls.Add(Me.Label3, 0, 2)
+        Me.TableLayoutPanel5.Controls.Add(Me.Label49, 0, 3)
+        Me.TableLayoutPanel5.Controls.Add(Me.txtBAmount, 1, 2)
+        Me.TableLayoutPanel5.Controls.Add(Me.txtBBalance, 1, 3)
+        Me.TableLayoutPanel5.Controls.Add(Me.Label4, 2, 2)
+        Me.TableLayoutPanel5.Controls.Add(Me.Label5, 2, 3)
+        Me.TableLayoutPanel5.Controls.Add(Me.txtBBalanceTemp, 1, 4)
+        Me.TableLayoutPanel5.Controls.Add(Me.Label7, 0, 4)
+        Me.TableLayoutPanel5.Controls.Add(Me.Label8, 2, 4)
+        Me.TableLayoutPanel5.Controls.Add(Me.txtBName, 1, 0)
+        Me.TableLayoutPanel5.Controls.Add(Me.cmbBudget, 3, 1)
+        Me.TableLayoutPanel5.Controls.Add(Me.txtBCode, 1, 1)
+        Me.TableLayoutPanel5.Controls.Add(Me.btnSelectBudget, 4, 0)
+        Me.TableLayoutPanel5.Name = "TableLayoutPanel5"
+        '
+        'Label1
+        '
+        resources.ApplyResources(Me.Label1, "Label1")
+        Me.Label1.Name = "Label1"
+        '
+        'Label2
+        '
+        resources.ApplyResources(Me.Label2, "Label2")
+        Me.Label2.Name = "Label2"
+        '
+        'Label3
+        '
+        resources.ApplyResources(Me.Label3, "Label3")
+        Me.Label3.Name = "Label3"
+        '
+        'Label49
+        '
+        resources.ApplyResources(Me.Label49, "Label49")
+        Me.Label49.Name = "Label49"
+        '
+        'txtBAmount
+        '
+        Me.txtBAmount.BackColor = System.Drawing.SystemColors.Control
+        Me.txtBAmount.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        resources.ApplyResources(Me.txtBAmount, "txtBAmount")
+        Me.txtBAmount.Name = "txtBAmount"
+        Me.txtBAmount.ReadOnly = True
+        '
+        'txtBBalance
+        '
+        Me.txtBBalance.BackColor = System.Drawing.SystemColors.Control
+        Me.txtBBalance.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        resources.ApplyResources(Me.txtBBalance, "txtBBalance")
+        Me.txtBBalance.Name = "txtBBalance"
+        Me.txtBBalance.ReadOnly = True
+        '
+        'Label4
+        '
+        resources.ApplyResources(Me.Label4, "Label4")
+        Me.Label4.Name = "Label4"
+        '
+        'Label5
+        '
+        resources.ApplyResources(Me.Label5, "Label5")
+        Me.Label5.Name = "Label5"
+        '
+        'txtBBalanceTemp
+        '
+        Me.txtBBalanceTemp.BackColor = System.Drawing.SystemColors.Control
+        Me.txtBBalanceTemp.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        resources.ApplyResources(Me.txtBBalanceTemp, "txtBBalanceTemp")
+        Me.txtBBalanceTemp.Name = "txtBBalanceTemp"
+        Me.txtBBalanceTemp.ReadOnly = True
+        '
+        'Label7
+        '
+        resources.ApplyResources(Me.Label7, "Label7")
+        Me.Label7.Name = "Label7"
+        '
+        'Label8
+        '
+        resources.ApplyResources(Me.Label8, "Label8")
+        Me.Label8.Name = "Label8"
+        '
+        'txtBName
+        '
+        resources.ApplyResources(Me.txtBName, "txtBName")
+        Me.txtBName.BackColor = System.Drawing.SystemColors.Control
+        Me.txtBName.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TableLayoutPanel5.SetColumnSpan(Me.txtBName, 2)
+        Me.txtBName.Name = "txtBName"
+        Me.txtBName.ReadOnly = True
+        '
+        'cmbBudget
+        '
+        Me.cmbBudget.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.Suggest
+        Me.cmbBudget.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.TableLayoutPanel5.SetColumnSpan(Me.cmbBudget, 2)
+        Me.cmbBudget.FormattingEnabled = True
+        resources.ApplyResources(Me.cmbBudget, "cmbBudget")
+        Me.cmbBudget.Name = "cmbBudget"
+        '
+        'txtBCode
+        '
+        resources.ApplyResources(Me.txtBCode, "txtBCode")
+        Me.txtBCode.BackColor = System.Drawing.SystemColors.Control
+        Me.txtBCode.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TableLayoutPanel5.SetColumnSpan(Me.txtBCode, 2)
+        Me.txtBCode.Name = "txtBCode"
+        Me.txtBCode.ReadOnly = True
+        '
+        'btnSelectBudget
+        '
+        resources.ApplyResources(Me.btnSelectBudget, "btnSelectBudget")
+        Me.btnSelectBudget.Image = My.Resources.Resources.View24
+        Me.btnSelectBudget.Name = "btnSelectBudget"
+        Me.btnSelectBudget.UseVisualStyleBackColor = True
+        '
+        'GroupBox4
+        '
+        resources.ApplyResources(Me.GroupBox4, "GroupBox4")
+        Me.GroupBox4.Controls.Add(Me.TableLayoutPanel6)
+        Me.GroupBox4.Name = "GroupBox4"
+        Me.GroupBox4.TabStop = False
+        '
+        'TableLayoutPanel6
+        '
+        resources.ApplyResources(Me.TableLayoutPanel6, "TableLayoutPanel6")
+        Me.TableLayoutPanel6.Controls.Add(Me.txtApprover, 1, 0)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label12, 0, 0)
+        Me.TableLayoutPanel6.Controls.Add(Me.btnSelectUser, 3, 0)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label19, 0, 2)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label6, 0, 1)
+        Me.TableLayoutPanel6.Controls.Add(Me.txtSuggestDate, 1, 2)
+        Me.TableLayoutPanel6.Controls.Add(Me.txtEmail, 1, 1)
+        Me.TableLayoutPanel6.Name = "TableLayoutPanel6"
+        '
+        'txtApprover
+        '
+        resources.ApplyResources(Me.txtApprover, "txtApprover")
+        Me.txtApprover.BackColor = System.Drawing.SystemColors.Control
+        Me.txtApprover.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtApprover.Name = "txtApprover"
+        Me.txtApprover.ReadOnly = True
+        '
+        'Label12
+        '
+        resources.ApplyResources(Me.Label12, "Label12")
+        Me.Label12.Name = "Label12"
+        '
+        'btnSelectUser
+        '
+        resources.ApplyResources(Me.btnSelectUser, "btnSelectUser")
+        Me.btnSelectUser.Image = My.Resources.Resources.View24
+        Me.btnSelectUser.Name = "btnSelectUser"
+        Me.btnSelectUser.UseVisualStyleBackColor = True
+        '
+        'Label19
+        '
+        resources.ApplyResources(Me.Label19, "Label19")
+        Me.Label19.Name = "Label19"
+        '
+        'Label6
+        '
+        resources.ApplyResources(Me.Label6, "Label6")
+        Me.Label6.Name = "Label6"
+        '
+        'txtSuggestDate
+        '
+        resources.ApplyResources(Me.txtSuggestDate, "txtSuggestDate")
+        Me.txtSuggestDate.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtSuggestDate.Name = "txtSuggestDate"
+        Me.txtSuggestDate.ReadOnly = True
+        '
+        'txtEmail
+        '
+        resources.ApplyResources(Me.txtEmail, "txtEmail")
+        Me.txtEmail.BackColor = System.Drawing.SystemColors.Control
+        Me.txtEmail.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtEmail.Name = "txtEmail"
+        Me.txtEmail.ReadOnly = True
+        '
+        'GroupBox1
+        '
+        resources.ApplyResources(Me.GroupBox1, "GroupBox1")
+        Me.GroupBox1.Controls.Add(Me.TableLayoutPanel3)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.TabStop = False
+        '
+        'TableLayoutPanel3
+        '
+        resources.ApplyResources(Me.TableLayoutPanel3, "TableLayoutPanel3")
+        Me.TableLayoutPanel3.Controls.Add(Me.btnCheckRepeat, 0, 0)
+        Me.TableLayoutPanel3.Controls.Add(Me.txtRepeat, 0, 0)
+        Me.TableLayoutPanel3.Name = "TableLayoutPanel3"
+        '
+        'btnCheckRepeat
+        '
+        Me.btnCheckRepeat.Image = My.Resources.Resources.DuplicateCheck24
+        resources.ApplyResources(Me.btnCheckRepeat, "btnCheckRepeat")
+        Me.btnCheckRepeat.Name = "btnCheckRepeat"
+        Me.btnCheckRepeat.UseVisualStyleBackColor = True
+        '
+        'txtRepeat
+        '
+        resources.ApplyResources(Me.txtRepeat, "txtRepeat")
+        Me.txtRepeat.BackColor = System.Drawing.SystemColors.Control
+        Me.txtRepeat.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtRepeat.Name = "txtRepeat"
+        Me.txtRepeat.ReadOnly = True
+        '
+        'pnBook
+        '
+        resources.ApplyResources(Me.pnBook, "pnBook")
+        Me.pnBook.Controls.Add(Me.pnlDetail)
+        Me.pnBook.Name = "pnBook"
+        '
+        'pnlDetail
+        '
+        resources.ApplyResources(Me.pnlDetail, "pnlDetail")
+        Me.pnlDetail.Name = "pnlDetail"
+        '
+        'pnType
+        '
+        Me.pnType.Controls.Add(Me.TableLayoutPanel11)
+        resources.ApplyResources(Me.pnType, "pnType")
+        Me.pnType.Name = "pnType"
+        '
+        'TableLayoutPanel11
+        '
+        resources.ApplyResources(Me.TableLayoutPanel11, "TableLayoutPanel11")
+        Me.TableLayoutPanel11.Controls.Add(Me.lblBookType, 0, 0)
+        Me.TableLayoutPanel11.Controls.Add(Me.cmbMatType, 1, 0)
+        Me.TableLayoutPanel11.Controls.Add(Me.Label14, 2, 0)
+        Me.TableLayoutPanel11.Name = "TableLayoutPanel11"
+        '
+        'lblBookType
+        '
+        resources.ApplyResources(Me.lblBookType, "lblBookType")
+        Me.lblBookType.Name = "lblBookType"
+        '
+        'cmbMatType
+        '
+        Me.cmbMatType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        resources.ApplyResources(Me.cmbMatType, "cmbMatType")
+        Me.cmbMatType.FormattingEnabled = True
+        Me.cmbMatType.Name = "cmbMatType"
+        '
+        'Label14
+        '
+        resources.ApplyResources(Me.Label14, "Label14")
+        Me.Label14.ForeColor = System.Drawing.Color.Red
+        Me.Label14.Name = "Label14"
+        '
+        'ToolStrip1
+        '
+        Me.ToolStrip1.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
+        Me.ToolStrip1.ImageScalingSize = New System.Drawing.Size(20, 20)
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tabSave, Me.tsbEdit, Me.tsbclear})
+        resources.ApplyResources(Me.ToolStrip1, "ToolStrip1")
+        Me.ToolStrip1.Name = "ToolStrip1"
+        '
+        'tabSave
+        '
+        Me.tabSave.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        resources.ApplyResources(Me.tabSave, "tabSave")
+        Me.tabSave.Image = My.Resources.Resources.Save24x24
+        Me.tabSave.Name = "tabSave"
+        '
+        'tsbEdit
+        '
+        Me.tsbEdit.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbEdit.Image = My.Resources.Resources.Edit24x24
+        resources.ApplyResources(Me.tsbEdit, "tsbEdit")
+        Me.tsbEdit.Name = "tsbEdit"
+        '
+        'tsbclear
+        '
+        Me.tsbclear.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbclear.Image = My.Resources.Resources.Redo24x24
+        resources.ApplyResources(Me.tsbclear, "tsbclear")
+        Me.tsbclear.Name = "tsbclear"
+        '
+        'pnCondition
+        '
+        resources.ApplyResources(Me.pnCondition, "pnCondition")
+        Me.pnCondition.Controls.Add(Me.GroupBox2)
+        Me.pnCondition.Name = "pnCondition"
+        '
+        'GroupBox2
+        '
+        resources.ApplyResources(Me.GroupBox2, "GroupBox2")
+        Me.GroupBox2.Controls.Add(Me.TableLayoutPanel19)
+        Me.GroupBox2.Name = "GroupBox2"
+        Me.GroupBox2.TabStop = False
+        '
+        'TableLayoutPanel19
+        '
+        resources.ApplyResources(Me.TableLayoutPanel19, "TableLayoutPanel19")
+        Me.TableLayoutPanel19.Controls.Add(Me.Label52, 0, 0)
+        Me.TableLayoutPanel19.Controls.Add(Me.Label46, 0, 2)
+        Me.TableLayoutPanel19.Controls.Add(Me.cmblocation, 1, 0)
+        Me.TableLayoutPanel19.Controls.Add(Me.cmbSearchBudget, 1, 2)
+        Me.TableLayoutPanel19.Controls.Add(Me.lblstatus, 0, 4)
+        Me.TableLayoutPanel19.Controls.Add(Me.cmbStatus, 1, 4)
+        Me.TableLayoutPanel19.Controls.Add(Me.cmbSearchType, 1, 6)
+        Me.TableLayoutPanel19.Controls.Add(Me.cmbPatron, 1, 5)
+        Me.TableLayoutPanel19.Controls.Add(Me.txtSearch, 2, 6)
+        Me.TableLayoutPanel19.Controls.Add(Me.Label15, 0, 6)
+        Me.TableLayoutPanel19.Controls.Add(Me.Label18, 0, 5)
+        Me.TableLayoutPanel19.Controls.Add(Me.btnClearSearch, 6, 6)
+        Me.TableLayoutPanel19.Controls.Add(Me.cmbCycle, 4, 2)
+        Me.TableLayoutPanel19.Controls.Add(Me.Label17, 3, 2)
+        Me.TableLayoutPanel19.Controls.Add(Me.Label47, 3, 4)
+        Me.TableLayoutPanel19.Controls.Add(Me.cmbSPrio, 4, 4)
+        Me.TableLayoutPanel19.Controls.Add(Me.btnSearch, 5, 6)
+        Me.TableLayoutPanel19.Name = "TableLayoutPanel19"
+        '
+        'Label52
+        '
+        resources.ApplyResources(Me.Label52, "Label52")
+        Me.Label52.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Label52.Name = "Label52"
+        '
+        'Label46
+        '
+        resources.ApplyResources(Me.Label46, "Label46")
+        Me.Label46.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Label46.Name = "Label46"
+        '
+        'cmblocation
+        '
+        Me.TableLayoutPanel19.SetColumnSpan(Me.cmblocation, 2)
+        Me.cmblocation.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        resources.ApplyResources(Me.cmblocation, "cmblocation")
+        Me.cmblocation.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.cmblocation.FormattingEnabled = True
+        Me.cmblocation.Name = "cmblocation"
+        Me.cmblocation.TabStop = False
+        '
+        'cmbSearchBudget
+        '
+        Me.TableLayoutPanel19.SetColumnSpan(Me.cmbSearchBudget, 2)
+        Me.cmbSearchBudget.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        resources.ApplyResources(Me.cmbSearchBudget, "cmbSearchBudget")
+        Me.cmbSearchBudget.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.cmbSearchBudget.FormattingEnabled = True
+        Me.cmbSearchBudget.Name = "cmbSearchBudget"
+        '
+        'lblstatus
+        '
+        resources.ApplyResources(Me.lblstatus, "lblstatus")
+        Me.lblstatus.Name = "lblstatus"
+        '
+        'cmbStatus
+        '
+        Me.TableLayoutPanel19.SetColumnSpan(Me.cmbStatus, 2)
+        Me.cmbStatus.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        resources.ApplyResources(Me.cmbStatus, "cmbStatus")
+        Me.cmbStatus.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.cmbStatus.FormattingEnabled = True
+        Me.cmbStatus.Name = "cmbStatus"
+        Me.cmbStatus.TabStop = False
+        '
+        'cmbSearchType
+        '
+        Me.cmbSearchType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        resources.ApplyResources(Me.cmbSearchType, "cmbSearchType")
+        Me.cmbSearchType.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.cmbSearchType.FormattingEnabled = True
+        Me.cmbSearchType.Items.AddRange(New Object() {resources.GetString("cmbSearchType.Items"), resources.GetString("cmbSearchType.Items1"), resources.GetString("cmbSearchType.Items2"), resources.GetString("cmbSearchType.Items3")})
+        Me.cmbSearchType.Name = "cmbSearchType"
+        Me.cmbSearchType.TabStop = False
+        '
+        'cmbPatron
+        '
+        Me.TableLayoutPanel19.SetColumnSpan(Me.cmbPatron, 2)
+        Me.cmbPatron.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        resources.ApplyResources(Me.cmbPatron, "cmbPatron")
+        Me.cmbPatron.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.cmbPatron.FormattingEnabled = True
+        Me.cmbPatron.Name = "cmbPatron"
+        Me.cmbPatron.TabStop = False
+        '
+        'txtSearch
+        '
+        Me.txtSearch.AcceptsReturn = True
+        resources.ApplyResources(Me.txtSearch, "txtSearch")
+        Me.txtSearch.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.txtSearch.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.CustomSource
+        Me.txtSearch.BackColor = System.Drawing.SystemColors.Window
+        Me.TableLayoutPanel19.SetColumnSpan(Me.txtSearch, 3)
+        Me.txtSearch.Name = "txtSearch"
+        '
+        'Label15
+        '
+        resources.ApplyResources(Me.Label15, "Label15")
+        Me.Label15.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Label15.Name = "Label15"
+        '
+        'Label18
+        '
+        resources.ApplyResources(Me.Label18, "Label18")
+        Me.Label18.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Label18.Name = "Label18"
+        '
+        'btnClearSearch
+        '
+        resources.ApplyResources(Me.btnClearSearch, "btnClearSearch")
+        Me.btnClearSearch.Name = "btnClearSearch"
+        Me.btnClearSearch.UseVisualStyleBackColor = True
+        '
+        'cmbCycle
+        '
+        Me.TableLayoutPanel19.SetColumnSpan(Me.cmbCycle, 3)
+        Me.cmbCycle.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbCycle.FormattingEnabled = True
+        resources.ApplyResources(Me.cmbCycle, "cmbCycle")
+        Me.cmbCycle.Name = "cmbCycle"
+        '
+        'Label17
+        '
+        resources.ApplyResources(Me.Label17, "Label17")
+        Me.Label17.Name = "Label17"
+        '
+        'Label47
+        '
+        resources.ApplyResources(Me.Label47, "Label47")
+        Me.Label47.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Label47.Name = "Label47"
+        '
+        'cmbSPrio
+        '
+        Me.TableLayoutPanel19.SetColumnSpan(Me.cmbSPrio, 3)
+        Me.cmbSPrio.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        resources.ApplyResources(Me.cmbSPrio, "cmbSPrio")
+        Me.cmbSPrio.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.cmbSPrio.FormattingEnabled = True
+        Me.cmbSPrio.Name = "cmbSPrio"
+        Me.cmbSPrio.TabStop = False
+        '
+        'btnSearch
+        '
+        Me.btnSearch.Image = My.Resources.Resources.View24
+        resources.ApplyResources(Me.btnSearch, "btnSearch")
+        Me.btnSearch.Name = "btnSearch"
+        Me.btnSearch.UseVisualStyleBackColor = True
+        '
+        'UcResourceSearch
+        '
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
+        Me.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.Controls.Add(Me.SplitContainer1)
+        Me.Controls.Add(Me.pnCondition)
+        resources.ApplyResources(Me, "$this")
+        Me.Name = "UcResourceSearch"
+        Me.SplitContainer1.Panel1.ResumeLayout(False)
+        Me.SplitContainer1.Panel2.ResumeLayout(False)
+        Me.SplitContainer1.Panel2.PerformLayout()
+        CType(Me.SplitContainer1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.SplitContainer1.ResumeLayout(False)
+        Me.grbDgv.ResumeLayout(False)
+        Me.grbDgv.PerformLayout()
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel2.PerformLayout()
+        CType(Me.dgvSuggestion, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.tsbControl.ResumeLayout(False)
+        Me.tsbControl.PerformLayout()
+        Me.pnNav.ResumeLayout(False)
+        Me.pnNav.PerformLayout()
+        Me.ToolStrip2.ResumeLayout(False)
+        Me.ToolStrip2.PerformLayout()
+        Me.Panel1.ResumeLayout(False)
+        Me.pnSplit.ResumeLayout(False)
+        Me.grbResource.ResumeLayout(False)
+        Me.grbResource.PerformLayout()
+        Me.pnAll.ResumeLayout(False)
+        Me.pnAll.PerformLayout()
+        Me.pnUserBudget.ResumeLayout(False)
+        Me.pnUserBudget.PerformLayout()
+        Me.GroupBox3.ResumeLayout(False)
+        Me.GroupBox3.PerformLayout()
+        Me.TableLayoutPanel5.ResumeLayout(False)
+        Me.TableLayoutPanel5.PerformLayout()
+        Me.GroupBox4.ResumeLayout(False)
+        Me.GroupBox4.PerformLayout()
+        Me.TableLayoutPanel6.ResumeLayout(False)
+        Me.TableLayoutPanel6.PerformLayout()
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        Me.TableLayoutPanel3.ResumeLayout(False)
+        Me.TableLayoutPanel3.PerformLayout()
+        Me.pnBook.ResumeLayout(False)
+        Me.pnBook.PerformLayout()
+        Me.pnType.ResumeLayout(False)
+        Me.pnType.PerformLayout()
+        Me.TableLayoutPanel11.ResumeLayout(False)
+        Me.TableLayoutPanel11.PerformLayout()
+        Me.ToolStrip1.ResumeLayout(False)
+        Me.ToolStrip1.PerformLayout()
+        Me.pnCondition.ResumeLayout(False)
+        Me.pnCondition.PerformLayout()
+        Me.GroupBox2.ResumeLayout(False)
+        Me.GroupBox2.PerformLayout()
+        Me.TableLayoutPanel19.ResumeLayout(False)
+        Me.TableLayoutPanel19.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents pnCondition As System.Windows.Forms.Panel
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents grbDgv As System.Windows.Forms.GroupBox
+    Friend WithEvents pnSplit As System.Windows.Forms.Panel
+    Friend WithEvents lblSplit As System.Windows.Forms.Label
+    Friend WithEvents pnNav As System.Windows.Forms.Panel
+    Friend WithEvents ckbAll As System.Windows.Forms.CheckBox
+    Friend WithEvents tsbControl As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbSearch As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbDelete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbPrint As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbExport As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbEditDetail As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TableLayoutPanel19 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents cmblocation As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbSearchBudget As System.Windows.Forms.ComboBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents cmbSearchType As System.Windows.Forms.ComboBox
+    Friend WithEvents txtSearch As System.Windows.Forms.TextBox
+    Friend WithEvents btnClearSearch As System.Windows.Forms.Button
+    Friend WithEvents btnSearch As System.Windows.Forms.Button
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents cmbSPrio As System.Windows.Forms.ComboBox
+    Friend WithEvents lblstatus As System.Windows.Forms.Label
+    Friend WithEvents cmbStatus As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbCycle As System.Windows.Forms.ComboBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents btnMail As System.Windows.Forms.Button
+    Friend WithEvents cmbPatron As System.Windows.Forms.ComboBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents dgvSuggestion As System.Windows.Forms.DataGridView
+    Friend WithEvents grbResource As System.Windows.Forms.GroupBox
+    Friend WithEvents pnAll As System.Windows.Forms.Panel
+    Friend WithEvents pnUserBudget As System.Windows.Forms.Panel
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents TableLayoutPanel5 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents txtBAmount As System.Windows.Forms.TextBox
+    Friend WithEvents txtBBalance As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtBBalanceTemp As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents txtBName As System.Windows.Forms.TextBox
+    Friend WithEvents cmbBudget As System.Windows.Forms.ComboBox
+    Friend WithEvents txtBCode As System.Windows.Forms.TextBox
+    Friend WithEvents btnSelectBudget As System.Windows.Forms.Button
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents TableLayoutPanel6 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents txtApprover As System.Windows.Forms.TextBox
+    Friend WithEvents btnSelectUser As System.Windows.Forms.Button
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents txtSuggestDate As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents TableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents btnCheckRepeat As System.Windows.Forms.Button
+    Friend WithEvents txtRepeat As System.Windows.Forms.TextBox
+    Friend WithEvents pnBook As System.Windows.Forms.Panel
+    Friend WithEvents pnlDetail As System.Windows.Forms.Panel
+    Friend WithEvents pnType As System.Windows.Forms.Panel
+    Friend WithEvents TableLayoutPanel11 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents lblBookType As System.Windows.Forms.Label
+    Friend WithEvents cmbMatType As System.Windows.Forms.ComboBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tabSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbEdit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbclear As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ColCheck As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents ColNo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColPRIO As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColACQBIBID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColACQITEMID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColPic As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents ColRepeatNote As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColComplete As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColCompleteComment As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColitemTitle As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColISBN As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColVDNAME As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColYEAR As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColEDITION As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Colquantity As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColPRICE As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Colunitname As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Colexpand As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Colupid As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Colstatus As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Colprocessid As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColUSERSUGGEST As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ToolStrip2 As System.Windows.Forms.ToolStrip
+    Friend WithEvents btnLast As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnNext As System.Windows.Forms.ToolStripButton
+    Friend WithEvents lblAllpage As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents txtPage As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents btnPrev As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnFirst As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripLabel2 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents cmbListNum As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripLabel3 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents imgLst As System.Windows.Forms.ImageList
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents Label6 As Label
+    Friend WithEvents txtEmail As TextBox
+End Class

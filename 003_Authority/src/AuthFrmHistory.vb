@@ -1,0 +1,65 @@
+Imports BelsaVik.Database
+Imports BelsaVik.Dates
+
+Public Class AuthFrmHistory
+    Private strSQL As String
+    Private dt As DataTable
+    Sub New(ByVal auth_id As String)
+        InitializeComponent()
+        LoadHistory(auth_id)
+    End Sub
+
+    Sub LoadHistory(ByVal auth_id As String)
+        Dim sql As String = ""
+
+        Dim _DbExecute As New BelsaVik.Database.DbExecute
+
+        sql = "Select a.HISDATE as dateact, a.HISNOTE, a.HISTIME as timeact, b.authactdetail, nvl(c.fnamethai||' '||c.lnamethai, a.officerid) username "
+        ' Inner joins drop history rows whose officer has no member record.
+        sql &= "from LIB_AUTHACTION b, LIB_AUTHHISTORY a ,lib_ptmember c, lib_ptofficer d  "
+        ' Doubling each single quote keeps the id inside the quoted literal.
+        sql &= "where a.authactid=b.authactid and a.authid= '" & Replace(auth_id, "'", "''") & "' and a.officerid = d.officerid and d.memberid = c.memberid  "
+
+
+        dt = _DbExecute.GetRows(sql)
+        If dt Is Nothing Then
+            Dim ErrStr As String = _DbExecute.GetError
+            If ErrStr <> "" Then
+                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "07", 1, 1, "1") & vbCrLf & ErrStr, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Return
+            End If
+        End If
+        Dim sdate, stime As String
+        Dim i As Integer
+        dgvBibHistory.Rows.Clear()
+        For i = 0 To dt.Rows.Count - 1
+            sdate = to_ShortDate(dt.Rows(i)("dateact").ToString())
+            stime = to_LongTime(dt.Rows(i)("timeact").ToString())
+            ' The "1" or "0" flag and the note stored here are what the icon click reads back. An
+            ' empty note gets the blank image and opens no dialog.
+            If dt.Rows(i)("hisnote").ToString() <> "" Then
+                dgvBibHistory.Rows.Add(i + 1, dt.Rows(i)("authactdetail").ToString(), dt.Rows(i)("username").ToString(), sdate & " " & stime, "1", My.Resources.GridInfo16, dt.Rows(i)("hisnote").ToString())
+            Else
+                dgvBibHistory.Rows.Add(i + 1, dt.Rows(i)("authactdetail").ToString(), dt.Rows(i)("username").ToString(), sdate & " " & stime, "0", My.Resources.GridNothing16, "")
+            End If
+        Next
+    End Sub
+
+    Private Sub dgvBibHistory_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvBibHistory.CellClick
+        Dim tmp As String
+        Dim col_index As Integer = dgvBibHistory.CurrentCell.ColumnIndex
+        ' Indexes follow the designer column order: 4 is the hidden note flag, 5 the icon, 6 the
+        ' hidden note text. Reordering the columns breaks this.
+        If col_index <> 5 Then : Return : End If
+        If dgvBibHistory.CurrentRow.Cells(4).Value.ToString() = "1" Then
+            tmp = dgvBibHistory.CurrentRow.Cells(6).Value.ToString()
+
+            Dim ff As DiglogHistoryDesc = New DiglogHistoryDesc(tmp)
+
+            If ff.ShowDialog() = DialogResult.OK Then
+
+            End If
+        End If
+    End Sub
+
+End Class

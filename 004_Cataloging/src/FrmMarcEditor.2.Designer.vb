@@ -1,0 +1,51 @@
+Partial Class FrmMarcEditor
+    Inherits BelsaVik._inheritForm
+
+    Friend WithEvents lbl As System.Windows.Forms.Label
+    Friend WithEvents txtBibID As System.Windows.Forms.TextBox
+    Friend WithEvents chkOpac As System.Windows.Forms.CheckBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtLeader As System.Windows.Forms.TextBox
+    Friend WithEvents myContextMenuStrip As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmiAddTag As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmiRemTag As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmiRepTag As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmiSymbol As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuInd As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents imlTemplate As System.Windows.Forms.ImageList
+    Friend WithEvents myStatusStrip As System.Windows.Forms.StatusStrip
+    Friend WithEvents lblMode As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lblCreate As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lblUpdate As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents cmbLeader07 As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbLeader06 As System.Windows.Forms.ComboBox
+    Friend WithEvents cmiSubfield As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents chkIndex As System.Windows.Forms.CheckBox
+    Friend WithEvents chkDelete As System.Windows.Forms.CheckBox
+    Friend WithEvents chkUnion As System.Windows.Forms.CheckBox
+    Friend WithEvents chkRDA As System.Windows.Forms.CheckBox
+    Friend WithEvents cmsTemplate As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmsExport As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tmiMarc As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tmiXml As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tmiMods As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tmiDtd As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents bgwUnion As System.ComponentModel.BackgroundWorker
+    Friend WithEvents bgwIndex As System.ComponentModel.BackgroundWorker
+    Friend WithEvents bgwStatus As System.ComponentModel.BackgroundWorker
+    Friend WithEvents lblMatType As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents cmsOpenFile As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tmiOpenMarc As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tmiOpenDc As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tmiOpenMedia As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsView As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tmiCardView As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tmiDCView As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tmiRDAView As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnHide As System.Windows.Forms.PictureBox
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents mnuEditor As UscMarcEditorMenu
+End Class

@@ -1,0 +1,4 @@
+Partial Class UscMarcEditorMenu
+    Inherits System.Windows.Forms.UserControl
+
+End Class

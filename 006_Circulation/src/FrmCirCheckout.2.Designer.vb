@@ -1,0 +1,62 @@
+Partial Class FrmCirCheckout
+    Inherits BelsaVik._inheritForm
+    Implements BelsaVik.ItfCirculation
+
+    Friend WithEvents gbxSearchPatron As System.Windows.Forms.GroupBox
+    Friend WithEvents txtPatroncode As System.Windows.Forms.TextBox
+    Friend WithEvents txtBarcode As System.Windows.Forms.TextBox
+    Friend WithEvents btnPatronOk As System.Windows.Forms.Button
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents TabControl2 As System.Windows.Forms.TabControl
+    Friend WithEvents tpBorrow As System.Windows.Forms.TabPage
+    Friend WithEvents tpBlock As System.Windows.Forms.TabPage
+    Friend WithEvents lblresult As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbRenew As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbEditDuedate As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents miniToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents tsbPrint As System.Windows.Forms.ToolStripButton
+    Friend WithEvents chkCHOSelectAll As System.Windows.Forms.CheckBox
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents lblNoteofficer As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents lblOfficerMark As System.Windows.Forms.Label
+    Friend WithEvents lblPatronMark As System.Windows.Forms.Label
+    Friend WithEvents lblItemResult As System.Windows.Forms.Label
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents tpPatronpay As System.Windows.Forms.TabPage
+    Friend WithEvents tpHold As System.Windows.Forms.TabPage
+    Friend WithEvents tpLost As System.Windows.Forms.TabPage
+    Friend WithEvents tpHistory As System.Windows.Forms.TabPage
+    Friend WithEvents imglist16 As System.Windows.Forms.ImageList
+    Friend WithEvents lblres As System.Windows.Forms.Label
+    Friend WithEvents Panel9 As System.Windows.Forms.Panel
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents LbPass As System.Windows.Forms.Label
+    Friend WithEvents LbFineMax As System.Windows.Forms.Label
+    Friend WithEvents LbSumFine As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents txtrfine As BelsaVik.WaterMarkTextBox
+    Friend WithEvents txtamountpay As BelsaVik.WaterMarkTextBox
+    Friend WithEvents btnNormalPay As System.Windows.Forms.Button
+    Friend WithEvents dgvBorrow As System.Windows.Forms.DataGridView
+    Friend WithEvents dgvHardBlock As System.Windows.Forms.DataGridView
+    Friend WithEvents dgvSoftBlock As System.Windows.Forms.DataGridView
+    Friend WithEvents dgvPatronpay As System.Windows.Forms.DataGridView
+    Friend WithEvents dgvItemHold As System.Windows.Forms.DataGridView
+    Friend WithEvents dgvBibHold As System.Windows.Forms.DataGridView
+    Friend WithEvents dgvLost As System.Windows.Forms.DataGridView
+    Friend WithEvents dgvHistory As System.Windows.Forms.DataGridView
+    Friend WithEvents chkallBorrow As System.Windows.Forms.CheckBox
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

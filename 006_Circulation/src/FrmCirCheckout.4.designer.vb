@@ -1,0 +1,60 @@
+Partial Class FrmCirCheckout
+    Inherits BelsaVik._inheritForm
+    Implements BelsaVik.ItfCirculation
+
+    Friend WithEvents DataGridViewTextBoxColumn67 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn68 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn69 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn70 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn71 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn72 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn73 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn74 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn75 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn76 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn77 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn78 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn79 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn80 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents btnEditnote As System.Windows.Forms.Button
+    Friend WithEvents tpdaliy As System.Windows.Forms.TabPage
+    Friend WithEvents dgvDailyBorrow As System.Windows.Forms.DataGridView
+    Friend WithEvents Panel10 As System.Windows.Forms.Panel
+    Friend WithEvents dtpCirDaily As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents dgvDailyReturn As System.Windows.Forms.DataGridView
+    Friend WithEvents rbtItemPay As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtAmountPay As System.Windows.Forms.RadioButton
+    Friend WithEvents chkpayCheckall As System.Windows.Forms.CheckBox
+    Friend WithEvents btnClear As System.Windows.Forms.Button
+    Friend WithEvents lnkSearchPatron As System.Windows.Forms.LinkLabel
+    Friend WithEvents gbxPatron As System.Windows.Forms.GroupBox
+    Friend WithEvents cmuBorrow As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmdrenew As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmdEditduedate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmditembor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmuItem As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmudisplayitem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tleditnote As System.Windows.Forms.ToolTip
+    Friend WithEvents tsbsortBorrow As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents tsbSortCheckoutdate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbSortDuedate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbSortAsc As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbSortDesc As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStrip2 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripLabel1 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents cboRowPerPage As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripLabel2 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents btnLastPage As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnNext As System.Windows.Forms.ToolStripButton
+    Friend WithEvents txtPage As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents btnPrv As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnFirstPage As System.Windows.Forms.ToolStripButton
+    Friend WithEvents lblallpage As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents btnRefresh As System.Windows.Forms.Button
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+End Class

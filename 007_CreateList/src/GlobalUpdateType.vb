@@ -1,0 +1,10 @@
+''' <summary>
+''' Codes match the same levels in CreateListType; Order and Circulation are absent.
+''' </summary>
+Public Enum GlobalUpdateType
+    Bibliographic = 1           ' Bibliographic Level
+    Item = 2                    ' Item Level (All Item Records)
+    Patron = 4                  ' Patron Level
+    Authority = 6               ' Authority Level
+    Journal_Index = 7           ' Journal Index
+End Enum

@@ -1,0 +1,3 @@
+Public Interface ItfSymbol
+    ReadOnly Property getSymbol() As String
+End Interface
