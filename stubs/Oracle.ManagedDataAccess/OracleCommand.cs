@@ -1,0 +1,191 @@
+// Stand-in for ODP.NET's OracleCommand: binds by position (the default) or by name (BindByName),
+// joins the connection's open transaction as ODP.NET does, and runs the translated SQL through
+// MySqlConnector. Stored procedures run as CALL, with out-parameters read back.
+using System;
+using System.Collections.Generic;
+using System.Data;
+using System.Data.Common;
+using System.Linq;
+using MySqlConnector;
+
+namespace Oracle.ManagedDataAccess.Client
+{
+    public sealed class OracleCommand : DbCommand, ICloneable
+    {
+        private OracleConnection _connection;
+        private readonly OracleParameterCollection _parameters = new OracleParameterCollection();
+        private string _commandText = "";
+
+        public OracleCommand() { }
+
+        public OracleCommand(string cmdText)
+        {
+            CommandText = cmdText;
+        }
+
+        public OracleCommand(string cmdText, OracleConnection conn)
+        {
+            CommandText = cmdText;
+            _connection = conn;
+        }
+
+        public OracleCommand(string cmdText, OracleConnection conn, OracleTransaction tx)
+            : this(cmdText, conn)
+        {
+            Transaction = tx;
+        }
+
+        public bool BindByName { get; set; }
+        public override string CommandText { get => _commandText; set => _commandText = value ?? ""; }
+        public override int CommandTimeout { get; set; } = 0;
+        public override CommandType CommandType { get; set; } = CommandType.Text;
+        public override bool DesignTimeVisible { get; set; }
+        public override UpdateRowSource UpdatedRowSource { get; set; } = UpdateRowSource.None;
+
+        public new OracleConnection Connection { get => _connection; set => _connection = value; }
+        protected override DbConnection DbConnection { get => _connection; set => _connection = (OracleConnection)value; }
+
+        public new OracleParameterCollection Parameters => _parameters;
+        protected override DbParameterCollection DbParameterCollection => _parameters;
+
+        public new OracleTransaction Transaction { get; set; }
+        protected override DbTransaction DbTransaction { get => Transaction; set => Transaction = (OracleTransaction)value; }
+
+        public override void Cancel() { }
+        public override void Prepare() { }
+
+        public object Clone()
+        {
+            var c = new OracleCommand(_commandText, _connection) { CommandType = CommandType, BindByName = BindByName, CommandTimeout = CommandTimeout, Transaction = Transaction };
+            foreach (OracleParameter p in _parameters) c.Parameters.Add((OracleParameter)p.Clone());
+            return c;
+        }
+
+        protected override DbParameter CreateDbParameter() => new OracleParameter();
+        public new OracleParameter CreateParameter() => new OracleParameter();
+
+        /// <summary>Out-parameters to read back after the command, with the server name of each.</summary>
+        private readonly List<KeyValuePair<OracleParameter, string>> _outs = new List<KeyValuePair<OracleParameter, string>>();
+
+        private MySqlCommand Build()
+        {
+            if (_connection == null) throw new InvalidOperationException("Connection property has not been initialized.");
+            if (_connection.State != ConnectionState.Open) throw new InvalidOperationException("Connection must be open for this operation");
+            var cmd = _connection.Inner.CreateCommand();
+            cmd.CommandTimeout = CommandTimeout;
+            cmd.Transaction = _connection.ActiveTransaction?.Inner;
+            _outs.Clear();
+            if (CommandType == CommandType.StoredProcedure)
+            {
+                var args = new List<string>();
+                var pre = new List<string>();
+                int k = 0;
+                foreach (OracleParameter p in _parameters.Items)
+                {
+                    if (p.Direction == ParameterDirection.ReturnValue) continue;
+                    if (p.Direction == ParameterDirection.Input)
+                    {
+                        args.Add("@p" + k);
+                        cmd.Parameters.AddWithValue("@p" + k, p.ToServerValue());
+                    }
+                    else
+                    {
+                        string v = "@o" + k;
+                        pre.Add("SET " + v + " = @p" + k);
+                        cmd.Parameters.AddWithValue("@p" + k, p.Direction == ParameterDirection.InputOutput ? p.ToServerValue() : DBNull.Value);
+                        args.Add(v);
+                        _outs.Add(new KeyValuePair<OracleParameter, string>(p, v));
+                    }
+                    k++;
+                }
+                string text = string.Join("; ", pre.Concat(new[] { "CALL " + _commandText.Trim() + "(" + string.Join(", ", args) + ")" }));
+                if (_outs.Count > 0) text += "; SELECT " + string.Join(", ", _outs.Select(o => o.Value));
+                cmd.CommandText = text;
+                return cmd;
+            }
+
+            var names = new List<string>();
+            cmd.CommandText = SqlTranslator.ReplaceBinds(_commandText, names);
+            var positional = _parameters.Items.ToList();
+            for (int i = 0; i < names.Count; i++)
+            {
+                OracleParameter p;
+                if (BindByName)
+                {
+                    int idx = _parameters.IndexOf(names[i]);
+                    p = idx < 0 ? null : _parameters[idx];
+                }
+                else
+                {
+                    p = i < positional.Count ? positional[i] : null;
+                }
+                if (p == null) throw new OracleException(1008, "ORA-01008: not all variables bound", null);
+                cmd.Parameters.AddWithValue("@p" + i, p.ToServerValue());
+            }
+            return cmd;
+        }
+
+        private void ReadOuts(MySqlDataReader r)
+        {
+            if (_outs.Count == 0) return;
+            do
+            {
+                if (r.FieldCount == _outs.Count && r.Read())
+                {
+                    for (int i = 0; i < _outs.Count; i++)
+                        _outs[i].Key.Value = OracleDataReader.Convert(r.GetValue(i));
+                }
+            } while (r.NextResult());
+        }
+
+        public override int ExecuteNonQuery()
+        {
+            try
+            {
+                using (var cmd = Build())
+                {
+                    if (_outs.Count == 0) return cmd.ExecuteNonQuery();
+                    using (var r = cmd.ExecuteReader())
+                    {
+                        ReadOuts(r);
+                        return r.RecordsAffected;
+                    }
+                }
+            }
+            catch (MySqlException ex)
+            {
+                throw OracleException.From(ex);
+            }
+        }
+
+        public override object ExecuteScalar()
+        {
+            try
+            {
+                using (var cmd = Build())
+                    return OracleDataReader.Convert(cmd.ExecuteScalar());
+            }
+            catch (MySqlException ex)
+            {
+                throw OracleException.From(ex);
+            }
+        }
+
+        public new OracleDataReader ExecuteReader() => (OracleDataReader)ExecuteDbDataReader(CommandBehavior.Default);
+
+        public new OracleDataReader ExecuteReader(CommandBehavior behavior) => (OracleDataReader)ExecuteDbDataReader(behavior);
+
+        protected override DbDataReader ExecuteDbDataReader(CommandBehavior behavior)
+        {
+            try
+            {
+                var cmd = Build();
+                return new OracleDataReader(cmd.ExecuteReader(behavior), cmd);
+            }
+            catch (MySqlException ex)
+            {
+                throw OracleException.From(ex);
+            }
+        }
+    }
+}

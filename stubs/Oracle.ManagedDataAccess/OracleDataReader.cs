@@ -1,0 +1,110 @@
+// Stand-in for ODP.NET's OracleDataReader over a MySqlConnector reader. Oracle hands every NUMBER
+// back as Decimal, so integer and decimal columns arrive as Decimal here too.
+using System;
+using System.Collections;
+using System.Data;
+using System.Data.Common;
+using MySqlConnector;
+
+namespace Oracle.ManagedDataAccess.Client
+{
+    public sealed class OracleDataReader : DbDataReader
+    {
+        private readonly MySqlDataReader _inner;
+        private readonly MySqlCommand _command;
+
+        internal OracleDataReader(MySqlDataReader inner, MySqlCommand command)
+        {
+            _inner = inner;
+            _command = command;
+        }
+
+        internal static object Convert(object value)
+        {
+            switch (value)
+            {
+                case sbyte v: return (decimal)v;
+                case byte v: return (decimal)v;
+                case short v: return (decimal)v;
+                case ushort v: return (decimal)v;
+                case int v: return (decimal)v;
+                case uint v: return (decimal)v;
+                case long v: return (decimal)v;
+                case ulong v: return (decimal)v;
+                case null: return DBNull.Value;
+                default: return value;
+            }
+        }
+
+        private static Type MapType(Type t)
+        {
+            if (t == typeof(sbyte) || t == typeof(byte) || t == typeof(short) || t == typeof(ushort) ||
+                t == typeof(int) || t == typeof(uint) || t == typeof(long) || t == typeof(ulong))
+                return typeof(decimal);
+            return t;
+        }
+
+        public override object this[int ordinal] => GetValue(ordinal);
+        public override object this[string name] => GetValue(GetOrdinal(name));
+        public override int Depth => _inner.Depth;
+        public override int FieldCount => _inner.FieldCount;
+        public override bool HasRows => _inner.HasRows;
+        public override bool IsClosed => _inner.IsClosed;
+        public override int RecordsAffected => _inner.RecordsAffected;
+
+        public override bool GetBoolean(int ordinal) => System.Convert.ToBoolean(GetValue(ordinal));
+        public override byte GetByte(int ordinal) => System.Convert.ToByte(GetValue(ordinal));
+        public override long GetBytes(int ordinal, long dataOffset, byte[] buffer, int bufferOffset, int length) => _inner.GetBytes(ordinal, dataOffset, buffer, bufferOffset, length);
+        public override char GetChar(int ordinal) => System.Convert.ToChar(GetValue(ordinal));
+        public override long GetChars(int ordinal, long dataOffset, char[] buffer, int bufferOffset, int length) => _inner.GetChars(ordinal, dataOffset, buffer, bufferOffset, length);
+        public override string GetDataTypeName(int ordinal) => _inner.GetDataTypeName(ordinal);
+        public override DateTime GetDateTime(int ordinal) => System.Convert.ToDateTime(GetValue(ordinal));
+        public override decimal GetDecimal(int ordinal) => System.Convert.ToDecimal(GetValue(ordinal));
+        public override double GetDouble(int ordinal) => System.Convert.ToDouble(GetValue(ordinal));
+        public override Type GetFieldType(int ordinal) => MapType(_inner.GetFieldType(ordinal));
+        public override float GetFloat(int ordinal) => System.Convert.ToSingle(GetValue(ordinal));
+        public override Guid GetGuid(int ordinal) => _inner.GetGuid(ordinal);
+        public override short GetInt16(int ordinal) => System.Convert.ToInt16(GetValue(ordinal));
+        public override int GetInt32(int ordinal) => System.Convert.ToInt32(GetValue(ordinal));
+        public override long GetInt64(int ordinal) => System.Convert.ToInt64(GetValue(ordinal));
+        public override string GetName(int ordinal) => _inner.GetName(ordinal);
+        public override int GetOrdinal(string name) => _inner.GetOrdinal(name);
+        public override string GetString(int ordinal) => System.Convert.ToString(GetValue(ordinal));
+        public override object GetValue(int ordinal) => Convert(_inner.GetValue(ordinal));
+
+        public override int GetValues(object[] values)
+        {
+            int n = Math.Min(values.Length, FieldCount);
+            for (int i = 0; i < n; i++) values[i] = GetValue(i);
+            return n;
+        }
+
+        public override bool IsDBNull(int ordinal) => _inner.IsDBNull(ordinal);
+        public override bool NextResult() => _inner.NextResult();
+        public override bool Read() => _inner.Read();
+        public override IEnumerator GetEnumerator() => new DbEnumerator(this);
+
+        public override DataTable GetSchemaTable()
+        {
+            var t = _inner.GetSchemaTable();
+            if (t != null && t.Columns.Contains("DataType"))
+            {
+                foreach (DataRow r in t.Rows)
+                    if (r["DataType"] is Type type) r["DataType"] = MapType(type);
+            }
+            return t;
+        }
+
+        public override void Close()
+        {
+            _inner.Close();
+            _command.Dispose();
+        }
+
+        protected override void Dispose(bool disposing)
+        {
+            if (disposing) Close();
+            base.Dispose(disposing);
+        }
+    }
+}
