@@ -340,7 +340,7 @@ Public Class SpineLabel
         ' length after the 270-degree turn. With a height of 3 cm (113.39 px) and text 80 px wide,
         ' x is 16.7; text that is wider starts at 0.
         Dim x As Double = If(size1.Width < SpineLabel.cm2px(template.cHeight), (SpineLabel.cm2px(template.cHeight) - size1.Width) / 2, 0)
-        Dim img As New Bitmap(SpineLabel.cm2px(template.cHeight), size1.Height)
+        Dim img As New Bitmap(CInt(SpineLabel.cm2px(template.cHeight)), CInt(size1.Height))
         aGraphics = Graphics.FromImage(img)
         aGraphics.Clear(Color.White)
         aGraphics.SmoothingMode = Drawing.Drawing2D.SmoothingMode.AntiAlias

@@ -1,5 +1,4 @@
 Imports System
-Imports System.Collections.IComparer
 
 Public Class dfCompare
     Implements System.Collections.IComparer
