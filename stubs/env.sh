@@ -8,3 +8,6 @@ if [ -z "${DISPLAY:-}" ]; then
         sleep 1
     fi
 fi
+# The Solr stand-in and the Z39.50 server (Zebra) that the program reaches through its settings.
+. stubs/solr/serve.sh
+. stubs/zebra/serve.sh
