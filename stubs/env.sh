@@ -1,6 +1,9 @@
 # Sourced by start.sh and test.sh: the machine-side stand-ins the program needs under Linux.
-# A display for WinForms (Xvfb), backslash paths as the code writes them (MONO_IOMAP).
+# A display for WinForms (Xvfb), backslash paths as the code writes them (MONO_IOMAP), the Windows
+# DLL stand-ins.
 export MONO_IOMAP=all
+# The Windows DLL stand-ins (libuser32.so, libwininet.so) in out/, for the modules in its sub-folders.
+export LD_LIBRARY_PATH="$(cd "$(dirname "${BASH_SOURCE[0]}")/.." && pwd)/out${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}"
 if [ -z "${DISPLAY:-}" ]; then
     export DISPLAY=:77
     if ! xdpyinfo -display "$DISPLAY" >/dev/null 2>&1 && ! [ -e /tmp/.X11-unix/X77 ]; then
