@@ -10,8 +10,8 @@ Namespace lmsservice
     <System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")>  _
     Partial Public Class ServiceSoapClient
-        Inherits System.ServiceModel.ClientBase(Of ElveRix.lmsservice.ServiceSoap)
-        Implements ElveRix.lmsservice.ServiceSoap
+        Inherits System.ServiceModel.ClientBase(Of lmsservice.ServiceSoap)
+        Implements lmsservice.ServiceSoap
         
         ''' <summary>
         ''' Each operation keeps three lazily created delegates: a begin step, an end step, and the
@@ -122,7 +122,7 @@ Namespace lmsservice
         Public Event getSearchTypeCompleted As System.EventHandler(Of getSearchTypeCompletedEventArgs)
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function logOn(ByVal request As ElveRix.lmsservice.logOnRequest) As ElveRix.lmsservice.logOnResponse Implements ElveRix.lmsservice.ServiceSoap.logOn
+        Public Function logOn(ByVal request As lmsservice.logOnRequest) As lmsservice.logOnResponse Implements lmsservice.ServiceSoap.logOn
             ' Channel is created by ClientBase on first use and opened by the first call. Any
             ' communication or fault exception from the service surfaces here to the blocking
             ' caller.
@@ -133,15 +133,15 @@ Namespace lmsservice
         ''' The credentials go into the request body exactly as passed, and nothing is checked on
         ''' this side. What the service returns for bad credentials is decided by the service.
         ''' </summary>
-        Public Function logOn(ByVal user As String, ByVal pwd As String) As ElveRix.LibrarianInfo
-            Dim inValue As ElveRix.lmsservice.logOnRequest = New ElveRix.lmsservice.logOnRequest()
-            inValue.Body = New ElveRix.lmsservice.logOnRequestBody()
+        Public Function logOn(ByVal user As String, ByVal pwd As String) As lmsservice.LibrarianInfo
+            Dim inValue As lmsservice.logOnRequest = New lmsservice.logOnRequest()
+            inValue.Body = New lmsservice.logOnRequestBody()
             inValue.Body.user = user
             inValue.Body.pwd = pwd
             ' The cast calls the interface member that takes the wrapped request. For some
             ' operations that member exists only under its lmsservice_ServiceSoap_ name, so
             ' calling by the plain name would not reach it.
-            Dim retVal As ElveRix.lmsservice.logOnResponse = CType(Me,ElveRix.lmsservice.ServiceSoap).logOn(inValue)
+            Dim retVal As lmsservice.logOnResponse = CType(Me,lmsservice.ServiceSoap).logOn(inValue)
             Return retVal.Body.logOnResult
         End Function
         
@@ -151,17 +151,17 @@ Namespace lmsservice
         ''' response.
         ''' </summary>
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BeginlogOn(ByVal request As ElveRix.lmsservice.logOnRequest, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.lmsservice.ServiceSoap.BeginlogOn
+        Public Function BeginlogOn(ByVal request As lmsservice.logOnRequest, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements lmsservice.ServiceSoap.BeginlogOn
             Return MyBase.Channel.BeginlogOn(request, callback, asyncState)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
         Public Function BeginlogOn(ByVal user As String, ByVal pwd As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult
-            Dim inValue As ElveRix.lmsservice.logOnRequest = New ElveRix.lmsservice.logOnRequest()
-            inValue.Body = New ElveRix.lmsservice.logOnRequestBody()
+            Dim inValue As lmsservice.logOnRequest = New lmsservice.logOnRequest()
+            inValue.Body = New lmsservice.logOnRequestBody()
             inValue.Body.user = user
             inValue.Body.pwd = pwd
-            Return CType(Me,ElveRix.lmsservice.ServiceSoap).BeginlogOn(inValue, callback, asyncState)
+            Return CType(Me,lmsservice.ServiceSoap).BeginlogOn(inValue, callback, asyncState)
         End Function
         
         ''' <summary>
@@ -169,7 +169,7 @@ Namespace lmsservice
         ''' the unwrapped EndlogOn below.
         ''' </summary>
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Function lmsservice_ServiceSoap_EndlogOn(ByVal result As System.IAsyncResult) As ElveRix.lmsservice.logOnResponse Implements ElveRix.lmsservice.ServiceSoap.EndlogOn
+        Function lmsservice_ServiceSoap_EndlogOn(ByVal result As System.IAsyncResult) As lmsservice.logOnResponse Implements lmsservice.ServiceSoap.EndlogOn
             Return MyBase.Channel.EndlogOn(result)
         End Function
         
@@ -178,8 +178,8 @@ Namespace lmsservice
         ''' finished yet, this blocks until it has, and any error from the service is thrown here.
         ''' </summary>
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function EndlogOn(ByVal result As System.IAsyncResult) As ElveRix.LibrarianInfo
-            Dim retVal As ElveRix.lmsservice.logOnResponse = CType(Me,ElveRix.lmsservice.ServiceSoap).EndlogOn(result)
+        Public Function EndlogOn(ByVal result As System.IAsyncResult) As lmsservice.LibrarianInfo
+            Dim retVal As lmsservice.logOnResponse = CType(Me,lmsservice.ServiceSoap).EndlogOn(result)
             Return retVal.Body.logOnResult
         End Function
         
@@ -196,7 +196,7 @@ Namespace lmsservice
         ''' The one-element array becomes e.Results, with the LibrarianInfo at index 0.
         ''' </summary>
         Private Function OnEndlogOn(ByVal result As System.IAsyncResult) As Object()
-            Dim retVal As ElveRix.LibrarianInfo = Me.EndlogOn(result)
+            Dim retVal As lmsservice.LibrarianInfo = Me.EndlogOn(result)
             Return New Object() {retVal}
         End Function
         
@@ -205,11 +205,11 @@ Namespace lmsservice
             ' logOnCompleted event. When no handler is attached, the completion is dropped, and so
             ' are the result and any error.
             If (Not (Me.logOnCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                Dim e As System.ServiceModel.ClientBase(Of lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs)
                 ' The results, error, cancel flag and userState from InvokeAsync are handed over
                 ' unchanged. If the call failed, the failure is in e.Error rather than thrown, and
                 ' a handler that ignores Error never sees it.
-                RaiseEvent logOnCompleted(Me, New ElveRix.lmsservice.logOnCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
+                RaiseEvent logOnCompleted(Me, New lmsservice.logOnCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
             End If
         End Sub
         
@@ -246,7 +246,7 @@ Namespace lmsservice
         End Sub
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Function lmsservice_ServiceSoap_logOff(ByVal request As ElveRix.lmsservice.logOffRequest) As ElveRix.lmsservice.logOffResponse Implements ElveRix.lmsservice.ServiceSoap.logOff
+        Function lmsservice_ServiceSoap_logOff(ByVal request As lmsservice.logOffRequest) As lmsservice.logOffResponse Implements lmsservice.ServiceSoap.logOff
             Return MyBase.Channel.logOff(request)
         End Function
         
@@ -255,34 +255,34 @@ Namespace lmsservice
         ''' through unchanged.
         ''' </summary>
         Public Function logOff(ByVal sessionid As String) As Boolean
-            Dim inValue As ElveRix.lmsservice.logOffRequest = New ElveRix.lmsservice.logOffRequest()
-            inValue.Body = New ElveRix.lmsservice.logOffRequestBody()
+            Dim inValue As lmsservice.logOffRequest = New lmsservice.logOffRequest()
+            inValue.Body = New lmsservice.logOffRequestBody()
             inValue.Body.sessionid = sessionid
-            Dim retVal As ElveRix.lmsservice.logOffResponse = CType(Me,ElveRix.lmsservice.ServiceSoap).logOff(inValue)
+            Dim retVal As lmsservice.logOffResponse = CType(Me,lmsservice.ServiceSoap).logOff(inValue)
             Return retVal.Body.logOffResult
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Function lmsservice_ServiceSoap_BeginlogOff(ByVal request As ElveRix.lmsservice.logOffRequest, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.lmsservice.ServiceSoap.BeginlogOff
+        Function lmsservice_ServiceSoap_BeginlogOff(ByVal request As lmsservice.logOffRequest, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements lmsservice.ServiceSoap.BeginlogOff
             Return MyBase.Channel.BeginlogOff(request, callback, asyncState)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
         Public Function BeginlogOff(ByVal sessionid As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult
-            Dim inValue As ElveRix.lmsservice.logOffRequest = New ElveRix.lmsservice.logOffRequest()
-            inValue.Body = New ElveRix.lmsservice.logOffRequestBody()
+            Dim inValue As lmsservice.logOffRequest = New lmsservice.logOffRequest()
+            inValue.Body = New lmsservice.logOffRequestBody()
             inValue.Body.sessionid = sessionid
-            Return CType(Me,ElveRix.lmsservice.ServiceSoap).BeginlogOff(inValue, callback, asyncState)
+            Return CType(Me,lmsservice.ServiceSoap).BeginlogOff(inValue, callback, asyncState)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Function lmsservice_ServiceSoap_EndlogOff(ByVal result As System.IAsyncResult) As ElveRix.lmsservice.logOffResponse Implements ElveRix.lmsservice.ServiceSoap.EndlogOff
+        Function lmsservice_ServiceSoap_EndlogOff(ByVal result As System.IAsyncResult) As lmsservice.logOffResponse Implements lmsservice.ServiceSoap.EndlogOff
             Return MyBase.Channel.EndlogOff(result)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
         Public Function EndlogOff(ByVal result As System.IAsyncResult) As Boolean
-            Dim retVal As ElveRix.lmsservice.logOffResponse = CType(Me,ElveRix.lmsservice.ServiceSoap).EndlogOff(result)
+            Dim retVal As lmsservice.logOffResponse = CType(Me,lmsservice.ServiceSoap).EndlogOff(result)
             Return retVal.Body.logOffResult
         End Function
         
@@ -304,8 +304,8 @@ Namespace lmsservice
         
         Private Sub OnlogOffCompleted(ByVal state As Object)
             If (Not (Me.logOffCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs)
-                RaiseEvent logOffCompleted(Me, New ElveRix.lmsservice.logOffCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
+                Dim e As System.ServiceModel.ClientBase(Of lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                RaiseEvent logOffCompleted(Me, New lmsservice.logOffCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
             End If
         End Sub
         
@@ -331,7 +331,7 @@ Namespace lmsservice
         End Sub
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Function lmsservice_ServiceSoap_downloadMarc(ByVal request As ElveRix.lmsservice.downloadMarcRequest) As ElveRix.lmsservice.downloadMarcResponse Implements ElveRix.lmsservice.ServiceSoap.downloadMarc
+        Function lmsservice_ServiceSoap_downloadMarc(ByVal request As lmsservice.downloadMarcRequest) As lmsservice.downloadMarcResponse Implements lmsservice.ServiceSoap.downloadMarc
             Return MyBase.Channel.downloadMarc(request)
         End Function
         
@@ -340,34 +340,34 @@ Namespace lmsservice
         ''' here.
         ''' </summary>
         Public Function downloadMarc(ByVal ucbibid As String) As Byte()
-            Dim inValue As ElveRix.lmsservice.downloadMarcRequest = New ElveRix.lmsservice.downloadMarcRequest()
-            inValue.Body = New ElveRix.lmsservice.downloadMarcRequestBody()
+            Dim inValue As lmsservice.downloadMarcRequest = New lmsservice.downloadMarcRequest()
+            inValue.Body = New lmsservice.downloadMarcRequestBody()
             inValue.Body.ucbibid = ucbibid
-            Dim retVal As ElveRix.lmsservice.downloadMarcResponse = CType(Me,ElveRix.lmsservice.ServiceSoap).downloadMarc(inValue)
+            Dim retVal As lmsservice.downloadMarcResponse = CType(Me,lmsservice.ServiceSoap).downloadMarc(inValue)
             Return retVal.Body.downloadMarcResult
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Function lmsservice_ServiceSoap_BegindownloadMarc(ByVal request As ElveRix.lmsservice.downloadMarcRequest, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.lmsservice.ServiceSoap.BegindownloadMarc
+        Function lmsservice_ServiceSoap_BegindownloadMarc(ByVal request As lmsservice.downloadMarcRequest, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements lmsservice.ServiceSoap.BegindownloadMarc
             Return MyBase.Channel.BegindownloadMarc(request, callback, asyncState)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
         Public Function BegindownloadMarc(ByVal ucbibid As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult
-            Dim inValue As ElveRix.lmsservice.downloadMarcRequest = New ElveRix.lmsservice.downloadMarcRequest()
-            inValue.Body = New ElveRix.lmsservice.downloadMarcRequestBody()
+            Dim inValue As lmsservice.downloadMarcRequest = New lmsservice.downloadMarcRequest()
+            inValue.Body = New lmsservice.downloadMarcRequestBody()
             inValue.Body.ucbibid = ucbibid
-            Return CType(Me,ElveRix.lmsservice.ServiceSoap).BegindownloadMarc(inValue, callback, asyncState)
+            Return CType(Me,lmsservice.ServiceSoap).BegindownloadMarc(inValue, callback, asyncState)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Function lmsservice_ServiceSoap_EnddownloadMarc(ByVal result As System.IAsyncResult) As ElveRix.lmsservice.downloadMarcResponse Implements ElveRix.lmsservice.ServiceSoap.EnddownloadMarc
+        Function lmsservice_ServiceSoap_EnddownloadMarc(ByVal result As System.IAsyncResult) As lmsservice.downloadMarcResponse Implements lmsservice.ServiceSoap.EnddownloadMarc
             Return MyBase.Channel.EnddownloadMarc(result)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
         Public Function EnddownloadMarc(ByVal result As System.IAsyncResult) As Byte()
-            Dim retVal As ElveRix.lmsservice.downloadMarcResponse = CType(Me,ElveRix.lmsservice.ServiceSoap).EnddownloadMarc(result)
+            Dim retVal As lmsservice.downloadMarcResponse = CType(Me,lmsservice.ServiceSoap).EnddownloadMarc(result)
             Return retVal.Body.downloadMarcResult
         End Function
         
@@ -386,8 +386,8 @@ Namespace lmsservice
         
         Private Sub OndownloadMarcCompleted(ByVal state As Object)
             If (Not (Me.downloadMarcCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs)
-                RaiseEvent downloadMarcCompleted(Me, New ElveRix.lmsservice.downloadMarcCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
+                Dim e As System.ServiceModel.ClientBase(Of lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                RaiseEvent downloadMarcCompleted(Me, New lmsservice.downloadMarcCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
             End If
         End Sub
         
@@ -413,7 +413,7 @@ Namespace lmsservice
         End Sub
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function downloadMarcByLocal(ByVal request As ElveRix.lmsservice.downloadMarcByLocalRequest) As ElveRix.lmsservice.downloadMarcByLocalResponse Implements ElveRix.lmsservice.ServiceSoap.downloadMarcByLocal
+        Public Function downloadMarcByLocal(ByVal request As lmsservice.downloadMarcByLocalRequest) As lmsservice.downloadMarcByLocalResponse Implements lmsservice.ServiceSoap.downloadMarcByLocal
             Return MyBase.Channel.downloadMarcByLocal(request)
         End Function
         
@@ -422,36 +422,36 @@ Namespace lmsservice
         ''' unchanged.
         ''' </summary>
         Public Function downloadMarcByLocal(ByVal localbibid As String, ByVal locationid As String) As Byte()
-            Dim inValue As ElveRix.lmsservice.downloadMarcByLocalRequest = New ElveRix.lmsservice.downloadMarcByLocalRequest()
-            inValue.Body = New ElveRix.lmsservice.downloadMarcByLocalRequestBody()
+            Dim inValue As lmsservice.downloadMarcByLocalRequest = New lmsservice.downloadMarcByLocalRequest()
+            inValue.Body = New lmsservice.downloadMarcByLocalRequestBody()
             inValue.Body.localbibid = localbibid
             inValue.Body.locationid = locationid
-            Dim retVal As ElveRix.lmsservice.downloadMarcByLocalResponse = CType(Me,ElveRix.lmsservice.ServiceSoap).downloadMarcByLocal(inValue)
+            Dim retVal As lmsservice.downloadMarcByLocalResponse = CType(Me,lmsservice.ServiceSoap).downloadMarcByLocal(inValue)
             Return retVal.Body.downloadMarcByLocalResult
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BegindownloadMarcByLocal(ByVal request As ElveRix.lmsservice.downloadMarcByLocalRequest, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.lmsservice.ServiceSoap.BegindownloadMarcByLocal
+        Public Function BegindownloadMarcByLocal(ByVal request As lmsservice.downloadMarcByLocalRequest, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements lmsservice.ServiceSoap.BegindownloadMarcByLocal
             Return MyBase.Channel.BegindownloadMarcByLocal(request, callback, asyncState)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
         Public Function BegindownloadMarcByLocal(ByVal localbibid As String, ByVal locationid As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult
-            Dim inValue As ElveRix.lmsservice.downloadMarcByLocalRequest = New ElveRix.lmsservice.downloadMarcByLocalRequest()
-            inValue.Body = New ElveRix.lmsservice.downloadMarcByLocalRequestBody()
+            Dim inValue As lmsservice.downloadMarcByLocalRequest = New lmsservice.downloadMarcByLocalRequest()
+            inValue.Body = New lmsservice.downloadMarcByLocalRequestBody()
             inValue.Body.localbibid = localbibid
             inValue.Body.locationid = locationid
-            Return CType(Me,ElveRix.lmsservice.ServiceSoap).BegindownloadMarcByLocal(inValue, callback, asyncState)
+            Return CType(Me,lmsservice.ServiceSoap).BegindownloadMarcByLocal(inValue, callback, asyncState)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Function lmsservice_ServiceSoap_EnddownloadMarcByLocal(ByVal result As System.IAsyncResult) As ElveRix.lmsservice.downloadMarcByLocalResponse Implements ElveRix.lmsservice.ServiceSoap.EnddownloadMarcByLocal
+        Function lmsservice_ServiceSoap_EnddownloadMarcByLocal(ByVal result As System.IAsyncResult) As lmsservice.downloadMarcByLocalResponse Implements lmsservice.ServiceSoap.EnddownloadMarcByLocal
             Return MyBase.Channel.EnddownloadMarcByLocal(result)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
         Public Function EnddownloadMarcByLocal(ByVal result As System.IAsyncResult) As Byte()
-            Dim retVal As ElveRix.lmsservice.downloadMarcByLocalResponse = CType(Me,ElveRix.lmsservice.ServiceSoap).EnddownloadMarcByLocal(result)
+            Dim retVal As lmsservice.downloadMarcByLocalResponse = CType(Me,lmsservice.ServiceSoap).EnddownloadMarcByLocal(result)
             Return retVal.Body.downloadMarcByLocalResult
         End Function
         
@@ -472,8 +472,8 @@ Namespace lmsservice
         
         Private Sub OndownloadMarcByLocalCompleted(ByVal state As Object)
             If (Not (Me.downloadMarcByLocalCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs)
-                RaiseEvent downloadMarcByLocalCompleted(Me, New ElveRix.lmsservice.downloadMarcByLocalCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
+                Dim e As System.ServiceModel.ClientBase(Of lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                RaiseEvent downloadMarcByLocalCompleted(Me, New lmsservice.downloadMarcByLocalCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
             End If
         End Sub
         
@@ -495,7 +495,7 @@ Namespace lmsservice
         End Sub
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function saveMarc(ByVal request As ElveRix.lmsservice.saveMarcRequest) As ElveRix.lmsservice.saveMarcResponse Implements ElveRix.lmsservice.ServiceSoap.saveMarc
+        Public Function saveMarc(ByVal request As lmsservice.saveMarcRequest) As lmsservice.saveMarcResponse Implements lmsservice.ServiceSoap.saveMarc
             Return MyBase.Channel.saveMarc(request)
         End Function
         
@@ -504,16 +504,16 @@ Namespace lmsservice
         ''' values. Whatever the caller passes in is replaced once the call returns. The Boolean
         ''' result and err are the only outcome reported for the save.
         ''' </summary>
-        Public Function saveMarc(ByVal sessionid As String, ByVal locationid As String, ByVal marcRecord() As Byte, ByRef recType As ElveRix.RecordType, ByRef err As String, ByRef repeat As String) As Boolean
-            Dim inValue As ElveRix.lmsservice.saveMarcRequest = New ElveRix.lmsservice.saveMarcRequest()
-            inValue.Body = New ElveRix.lmsservice.saveMarcRequestBody()
+        Public Function saveMarc(ByVal sessionid As String, ByVal locationid As String, ByVal marcRecord() As Byte, ByRef recType As lmsservice.RecordType, ByRef err As String, ByRef repeat As String) As Boolean
+            Dim inValue As lmsservice.saveMarcRequest = New lmsservice.saveMarcRequest()
+            inValue.Body = New lmsservice.saveMarcRequestBody()
             inValue.Body.sessionid = sessionid
             inValue.Body.locationid = locationid
             inValue.Body.marcRecord = marcRecord
             inValue.Body.recType = recType
             inValue.Body.err = err
             inValue.Body.repeat = repeat
-            Dim retVal As ElveRix.lmsservice.saveMarcResponse = CType(Me,ElveRix.lmsservice.ServiceSoap).saveMarc(inValue)
+            Dim retVal As lmsservice.saveMarcResponse = CType(Me,lmsservice.ServiceSoap).saveMarc(inValue)
             ' These assignments run only if the call returned a response. If the channel throws,
             ' the caller's ByRef variables keep the values they were passed with.
             recType = retVal.Body.recType
@@ -523,7 +523,7 @@ Namespace lmsservice
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BeginsaveMarc(ByVal request As ElveRix.lmsservice.saveMarcRequest, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.lmsservice.ServiceSoap.BeginsaveMarc
+        Public Function BeginsaveMarc(ByVal request As lmsservice.saveMarcRequest, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements lmsservice.ServiceSoap.BeginsaveMarc
             Return MyBase.Channel.BeginsaveMarc(request, callback, asyncState)
         End Function
         
@@ -532,20 +532,20 @@ Namespace lmsservice
         ''' EndsaveMarc once the call finishes.
         ''' </summary>
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BeginsaveMarc(ByVal sessionid As String, ByVal locationid As String, ByVal marcRecord() As Byte, ByVal recType As ElveRix.RecordType, ByVal err As String, ByVal repeat As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult
-            Dim inValue As ElveRix.lmsservice.saveMarcRequest = New ElveRix.lmsservice.saveMarcRequest()
-            inValue.Body = New ElveRix.lmsservice.saveMarcRequestBody()
+        Public Function BeginsaveMarc(ByVal sessionid As String, ByVal locationid As String, ByVal marcRecord() As Byte, ByVal recType As lmsservice.RecordType, ByVal err As String, ByVal repeat As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult
+            Dim inValue As lmsservice.saveMarcRequest = New lmsservice.saveMarcRequest()
+            inValue.Body = New lmsservice.saveMarcRequestBody()
             inValue.Body.sessionid = sessionid
             inValue.Body.locationid = locationid
             inValue.Body.marcRecord = marcRecord
             inValue.Body.recType = recType
             inValue.Body.err = err
             inValue.Body.repeat = repeat
-            Return CType(Me,ElveRix.lmsservice.ServiceSoap).BeginsaveMarc(inValue, callback, asyncState)
+            Return CType(Me,lmsservice.ServiceSoap).BeginsaveMarc(inValue, callback, asyncState)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function EndsaveMarc(ByVal result As System.IAsyncResult) As ElveRix.lmsservice.saveMarcResponse Implements ElveRix.lmsservice.ServiceSoap.EndsaveMarc
+        Public Function EndsaveMarc(ByVal result As System.IAsyncResult) As lmsservice.saveMarcResponse Implements lmsservice.ServiceSoap.EndsaveMarc
             Return MyBase.Channel.EndsaveMarc(result)
         End Function
         
@@ -554,8 +554,8 @@ Namespace lmsservice
         ''' from the response before returning the Boolean result.
         ''' </summary>
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function EndsaveMarc(ByVal result As System.IAsyncResult, ByRef recType As ElveRix.RecordType, ByRef err As String, ByRef repeat As String) As Boolean
-            Dim retVal As ElveRix.lmsservice.saveMarcResponse = CType(Me,ElveRix.lmsservice.ServiceSoap).EndsaveMarc(result)
+        Public Function EndsaveMarc(ByVal result As System.IAsyncResult, ByRef recType As lmsservice.RecordType, ByRef err As String, ByRef repeat As String) As Boolean
+            Dim retVal As lmsservice.saveMarcResponse = CType(Me,lmsservice.ServiceSoap).EndsaveMarc(result)
             recType = retVal.Body.recType
             err = retVal.Body.err
             repeat = retVal.Body.repeat
@@ -571,7 +571,7 @@ Namespace lmsservice
             Dim sessionid As String = CType(inValues(0),String)
             Dim locationid As String = CType(inValues(1),String)
             Dim marcRecord() As Byte = CType(inValues(2),Byte())
-            Dim recType As ElveRix.RecordType = CType(inValues(3),ElveRix.RecordType)
+            Dim recType As lmsservice.RecordType = CType(inValues(3),lmsservice.RecordType)
             Dim err As String = CType(inValues(4),String)
             Dim repeat As String = CType(inValues(5),String)
             Return Me.BeginsaveMarc(sessionid, locationid, marcRecord, recType, err, repeat, callback, asyncState)
@@ -582,7 +582,7 @@ Namespace lmsservice
             ' repeat, and the zero value for recType. This only gives the variables a starting
             ' value before they go ByRef into EndsaveMarc, which overwrites all three from the
             ' response.
-            Dim recType As ElveRix.RecordType = Me.GetDefaultValueForInitialization(Of ElveRix.RecordType)
+            Dim recType As lmsservice.RecordType = Me.GetDefaultValueForInitialization(Of lmsservice.RecordType)
             Dim err As String = Me.GetDefaultValueForInitialization(Of String)
             Dim repeat As String = Me.GetDefaultValueForInitialization(Of String)
             Dim retVal As Boolean = Me.EndsaveMarc(result, recType, err, repeat)
@@ -594,8 +594,8 @@ Namespace lmsservice
         
         Private Sub OnsaveMarcCompleted(ByVal state As Object)
             If (Not (Me.saveMarcCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs)
-                RaiseEvent saveMarcCompleted(Me, New ElveRix.lmsservice.saveMarcCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
+                Dim e As System.ServiceModel.ClientBase(Of lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                RaiseEvent saveMarcCompleted(Me, New lmsservice.saveMarcCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
             End If
         End Sub
         
@@ -604,11 +604,11 @@ Namespace lmsservice
         ''' sends back never reach the caller's variables. They arrive only in the completed event's
         ''' results.
         ''' </summary>
-        Public Overloads Sub saveMarcAsync(ByVal sessionid As String, ByVal locationid As String, ByVal marcRecord() As Byte, ByVal recType As ElveRix.RecordType, ByVal err As String, ByVal repeat As String)
+        Public Overloads Sub saveMarcAsync(ByVal sessionid As String, ByVal locationid As String, ByVal marcRecord() As Byte, ByVal recType As lmsservice.RecordType, ByVal err As String, ByVal repeat As String)
             Me.saveMarcAsync(sessionid, locationid, marcRecord, recType, err, repeat, Nothing)
         End Sub
         
-        Public Overloads Sub saveMarcAsync(ByVal sessionid As String, ByVal locationid As String, ByVal marcRecord() As Byte, ByVal recType As ElveRix.RecordType, ByVal err As String, ByVal repeat As String, ByVal userState As Object)
+        Public Overloads Sub saveMarcAsync(ByVal sessionid As String, ByVal locationid As String, ByVal marcRecord() As Byte, ByVal recType As lmsservice.RecordType, ByVal err As String, ByVal repeat As String, ByVal userState As Object)
             If (Me.onBeginsaveMarcDelegate Is Nothing) Then
                 Me.onBeginsaveMarcDelegate = AddressOf Me.OnBeginsaveMarc
             End If
@@ -625,7 +625,7 @@ Namespace lmsservice
         End Sub
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function delMarc(ByVal request As ElveRix.lmsservice.delMarcRequest) As ElveRix.lmsservice.delMarcResponse Implements ElveRix.lmsservice.ServiceSoap.delMarc
+        Public Function delMarc(ByVal request As lmsservice.delMarcRequest) As lmsservice.delMarcResponse Implements lmsservice.ServiceSoap.delMarc
             Return MyBase.Channel.delMarc(request)
         End Function
         
@@ -634,41 +634,41 @@ Namespace lmsservice
         ''' the returned err are the only outcome reported for the delete.
         ''' </summary>
         Public Function delMarc(ByVal sessionid As String, ByVal locationid As String, ByVal localbibid As String, ByRef err As String) As Boolean
-            Dim inValue As ElveRix.lmsservice.delMarcRequest = New ElveRix.lmsservice.delMarcRequest()
-            inValue.Body = New ElveRix.lmsservice.delMarcRequestBody()
+            Dim inValue As lmsservice.delMarcRequest = New lmsservice.delMarcRequest()
+            inValue.Body = New lmsservice.delMarcRequestBody()
             inValue.Body.sessionid = sessionid
             inValue.Body.locationid = locationid
             inValue.Body.localbibid = localbibid
             inValue.Body.err = err
-            Dim retVal As ElveRix.lmsservice.delMarcResponse = CType(Me,ElveRix.lmsservice.ServiceSoap).delMarc(inValue)
+            Dim retVal As lmsservice.delMarcResponse = CType(Me,lmsservice.ServiceSoap).delMarc(inValue)
             err = retVal.Body.err
             Return retVal.Body.delMarcResult
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BegindelMarc(ByVal request As ElveRix.lmsservice.delMarcRequest, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.lmsservice.ServiceSoap.BegindelMarc
+        Public Function BegindelMarc(ByVal request As lmsservice.delMarcRequest, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements lmsservice.ServiceSoap.BegindelMarc
             Return MyBase.Channel.BegindelMarc(request, callback, asyncState)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
         Public Function BegindelMarc(ByVal sessionid As String, ByVal locationid As String, ByVal localbibid As String, ByVal err As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult
-            Dim inValue As ElveRix.lmsservice.delMarcRequest = New ElveRix.lmsservice.delMarcRequest()
-            inValue.Body = New ElveRix.lmsservice.delMarcRequestBody()
+            Dim inValue As lmsservice.delMarcRequest = New lmsservice.delMarcRequest()
+            inValue.Body = New lmsservice.delMarcRequestBody()
             inValue.Body.sessionid = sessionid
             inValue.Body.locationid = locationid
             inValue.Body.localbibid = localbibid
             inValue.Body.err = err
-            Return CType(Me,ElveRix.lmsservice.ServiceSoap).BegindelMarc(inValue, callback, asyncState)
+            Return CType(Me,lmsservice.ServiceSoap).BegindelMarc(inValue, callback, asyncState)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function EnddelMarc(ByVal result As System.IAsyncResult) As ElveRix.lmsservice.delMarcResponse Implements ElveRix.lmsservice.ServiceSoap.EnddelMarc
+        Public Function EnddelMarc(ByVal result As System.IAsyncResult) As lmsservice.delMarcResponse Implements lmsservice.ServiceSoap.EnddelMarc
             Return MyBase.Channel.EnddelMarc(result)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
         Public Function EnddelMarc(ByVal result As System.IAsyncResult, ByRef err As String) As Boolean
-            Dim retVal As ElveRix.lmsservice.delMarcResponse = CType(Me,ElveRix.lmsservice.ServiceSoap).EnddelMarc(result)
+            Dim retVal As lmsservice.delMarcResponse = CType(Me,lmsservice.ServiceSoap).EnddelMarc(result)
             err = retVal.Body.err
             Return retVal.Body.delMarcResult
         End Function
@@ -696,8 +696,8 @@ Namespace lmsservice
         
         Private Sub OndelMarcCompleted(ByVal state As Object)
             If (Not (Me.delMarcCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs)
-                RaiseEvent delMarcCompleted(Me, New ElveRix.lmsservice.delMarcCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
+                Dim e As System.ServiceModel.ClientBase(Of lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                RaiseEvent delMarcCompleted(Me, New lmsservice.delMarcCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
             End If
         End Sub
         
@@ -723,7 +723,7 @@ Namespace lmsservice
         End Sub
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function getUCBib(ByVal request As ElveRix.lmsservice.getUCBibRequest) As ElveRix.lmsservice.getUCBibResponse Implements ElveRix.lmsservice.ServiceSoap.getUCBib
+        Public Function getUCBib(ByVal request As lmsservice.getUCBibRequest) As lmsservice.getUCBibResponse Implements lmsservice.ServiceSoap.getUCBib
             Return MyBase.Channel.getUCBib(request)
         End Function
         
@@ -732,9 +732,9 @@ Namespace lmsservice
         ''' it holds what the service reported, not what the caller passed. pageno and perpage are
         ''' passed through as given, and any paging rule is the service's.
         ''' </summary>
-        Public Function getUCBib(ByVal searchtype As ElveRix.SearchType, ByVal keyword As String, ByVal locationPrefix As String, ByVal rectype As ElveRix.RecordType, ByVal pageno As Integer, ByVal perpage As Integer, ByRef totalRecord As Integer) As ElveRix.BibData()
-            Dim inValue As ElveRix.lmsservice.getUCBibRequest = New ElveRix.lmsservice.getUCBibRequest()
-            inValue.Body = New ElveRix.lmsservice.getUCBibRequestBody()
+        Public Function getUCBib(ByVal searchtype As lmsservice.SearchType, ByVal keyword As String, ByVal locationPrefix As String, ByVal rectype As lmsservice.RecordType, ByVal pageno As Integer, ByVal perpage As Integer, ByRef totalRecord As Integer) As lmsservice.BibData()
+            Dim inValue As lmsservice.getUCBibRequest = New lmsservice.getUCBibRequest()
+            inValue.Body = New lmsservice.getUCBibRequestBody()
             inValue.Body.searchtype = searchtype
             inValue.Body.keyword = keyword
             inValue.Body.locationPrefix = locationPrefix
@@ -742,13 +742,13 @@ Namespace lmsservice
             inValue.Body.pageno = pageno
             inValue.Body.perpage = perpage
             inValue.Body.totalRecord = totalRecord
-            Dim retVal As ElveRix.lmsservice.getUCBibResponse = CType(Me,ElveRix.lmsservice.ServiceSoap).getUCBib(inValue)
+            Dim retVal As lmsservice.getUCBibResponse = CType(Me,lmsservice.ServiceSoap).getUCBib(inValue)
             totalRecord = retVal.Body.totalRecord
             Return retVal.Body.getUCBibResult
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BegingetUCBib(ByVal request As ElveRix.lmsservice.getUCBibRequest, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.lmsservice.ServiceSoap.BegingetUCBib
+        Public Function BegingetUCBib(ByVal request As lmsservice.getUCBibRequest, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements lmsservice.ServiceSoap.BegingetUCBib
             Return MyBase.Channel.BegingetUCBib(request, callback, asyncState)
         End Function
         
@@ -757,9 +757,9 @@ Namespace lmsservice
         ''' EndgetUCBib.
         ''' </summary>
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BegingetUCBib(ByVal searchtype As ElveRix.SearchType, ByVal keyword As String, ByVal locationPrefix As String, ByVal rectype As ElveRix.RecordType, ByVal pageno As Integer, ByVal perpage As Integer, ByVal totalRecord As Integer, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult
-            Dim inValue As ElveRix.lmsservice.getUCBibRequest = New ElveRix.lmsservice.getUCBibRequest()
-            inValue.Body = New ElveRix.lmsservice.getUCBibRequestBody()
+        Public Function BegingetUCBib(ByVal searchtype As lmsservice.SearchType, ByVal keyword As String, ByVal locationPrefix As String, ByVal rectype As lmsservice.RecordType, ByVal pageno As Integer, ByVal perpage As Integer, ByVal totalRecord As Integer, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult
+            Dim inValue As lmsservice.getUCBibRequest = New lmsservice.getUCBibRequest()
+            inValue.Body = New lmsservice.getUCBibRequestBody()
             inValue.Body.searchtype = searchtype
             inValue.Body.keyword = keyword
             inValue.Body.locationPrefix = locationPrefix
@@ -767,17 +767,17 @@ Namespace lmsservice
             inValue.Body.pageno = pageno
             inValue.Body.perpage = perpage
             inValue.Body.totalRecord = totalRecord
-            Return CType(Me,ElveRix.lmsservice.ServiceSoap).BegingetUCBib(inValue, callback, asyncState)
+            Return CType(Me,lmsservice.ServiceSoap).BegingetUCBib(inValue, callback, asyncState)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function EndgetUCBib(ByVal result As System.IAsyncResult) As ElveRix.lmsservice.getUCBibResponse Implements ElveRix.lmsservice.ServiceSoap.EndgetUCBib
+        Public Function EndgetUCBib(ByVal result As System.IAsyncResult) As lmsservice.getUCBibResponse Implements lmsservice.ServiceSoap.EndgetUCBib
             Return MyBase.Channel.EndgetUCBib(result)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function EndgetUCBib(ByVal result As System.IAsyncResult, ByRef totalRecord As Integer) As ElveRix.BibData()
-            Dim retVal As ElveRix.lmsservice.getUCBibResponse = CType(Me,ElveRix.lmsservice.ServiceSoap).EndgetUCBib(result)
+        Public Function EndgetUCBib(ByVal result As System.IAsyncResult, ByRef totalRecord As Integer) As lmsservice.BibData()
+            Dim retVal As lmsservice.getUCBibResponse = CType(Me,lmsservice.ServiceSoap).EndgetUCBib(result)
             totalRecord = retVal.Body.totalRecord
             Return retVal.Body.getUCBibResult
         End Function
@@ -788,10 +788,10 @@ Namespace lmsservice
         ''' Error.
         ''' </summary>
         Private Function OnBegingetUCBib(ByVal inValues() As Object, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult
-            Dim searchtype As ElveRix.SearchType = CType(inValues(0),ElveRix.SearchType)
+            Dim searchtype As lmsservice.SearchType = CType(inValues(0),lmsservice.SearchType)
             Dim keyword As String = CType(inValues(1),String)
             Dim locationPrefix As String = CType(inValues(2),String)
-            Dim rectype As ElveRix.RecordType = CType(inValues(3),ElveRix.RecordType)
+            Dim rectype As lmsservice.RecordType = CType(inValues(3),lmsservice.RecordType)
             Dim pageno As Integer = CType(inValues(4),Integer)
             Dim perpage As Integer = CType(inValues(5),Integer)
             Dim totalRecord As Integer = CType(inValues(6),Integer)
@@ -802,19 +802,19 @@ Namespace lmsservice
             ' Gives totalRecord a starting value of 0 before it is passed ByRef. EndgetUCBib
             ' always overwrites it from the response.
             Dim totalRecord As Integer = Me.GetDefaultValueForInitialization(Of Integer)
-            Dim retVal() As ElveRix.BibData = Me.EndgetUCBib(result, totalRecord)
+            Dim retVal() As lmsservice.BibData = Me.EndgetUCBib(result, totalRecord)
             ' The completed event receives totalRecord at index 0 and the record array at index 1.
             Return New Object() {totalRecord, retVal}
         End Function
         
         Private Sub OngetUCBibCompleted(ByVal state As Object)
             If (Not (Me.getUCBibCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs)
-                RaiseEvent getUCBibCompleted(Me, New ElveRix.lmsservice.getUCBibCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
+                Dim e As System.ServiceModel.ClientBase(Of lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                RaiseEvent getUCBibCompleted(Me, New lmsservice.getUCBibCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
             End If
         End Sub
         
-        Public Overloads Sub getUCBibAsync(ByVal searchtype As ElveRix.SearchType, ByVal keyword As String, ByVal locationPrefix As String, ByVal rectype As ElveRix.RecordType, ByVal pageno As Integer, ByVal perpage As Integer, ByVal totalRecord As Integer)
+        Public Overloads Sub getUCBibAsync(ByVal searchtype As lmsservice.SearchType, ByVal keyword As String, ByVal locationPrefix As String, ByVal rectype As lmsservice.RecordType, ByVal pageno As Integer, ByVal perpage As Integer, ByVal totalRecord As Integer)
             Me.getUCBibAsync(searchtype, keyword, locationPrefix, rectype, pageno, perpage, totalRecord, Nothing)
         End Sub
         
@@ -822,7 +822,7 @@ Namespace lmsservice
         ''' totalRecord is ByVal here. The count returned by the service is only available from the
         ''' completed event's results.
         ''' </summary>
-        Public Overloads Sub getUCBibAsync(ByVal searchtype As ElveRix.SearchType, ByVal keyword As String, ByVal locationPrefix As String, ByVal rectype As ElveRix.RecordType, ByVal pageno As Integer, ByVal perpage As Integer, ByVal totalRecord As Integer, ByVal userState As Object)
+        Public Overloads Sub getUCBibAsync(ByVal searchtype As lmsservice.SearchType, ByVal keyword As String, ByVal locationPrefix As String, ByVal rectype As lmsservice.RecordType, ByVal pageno As Integer, ByVal perpage As Integer, ByVal totalRecord As Integer, ByVal userState As Object)
             If (Me.onBegingetUCBibDelegate Is Nothing) Then
                 Me.onBegingetUCBibDelegate = AddressOf Me.OnBegingetUCBib
             End If
@@ -838,7 +838,7 @@ Namespace lmsservice
         End Sub
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function getSearchType(ByVal request As ElveRix.lmsservice.getSearchTypeRequest) As ElveRix.lmsservice.getSearchTypeResponse Implements ElveRix.lmsservice.ServiceSoap.getSearchType
+        Public Function getSearchType(ByVal request As lmsservice.getSearchTypeRequest) As lmsservice.getSearchTypeResponse Implements lmsservice.ServiceSoap.getSearchType
             Return MyBase.Channel.getSearchType(request)
         End Function
         
@@ -846,33 +846,33 @@ Namespace lmsservice
         ''' The request body carries no fields. The whole list comes back from the service in one
         ''' call.
         ''' </summary>
-        Public Function getSearchType() As ElveRix.SearchTypePairs()
-            Dim inValue As ElveRix.lmsservice.getSearchTypeRequest = New ElveRix.lmsservice.getSearchTypeRequest()
-            inValue.Body = New ElveRix.lmsservice.getSearchTypeRequestBody()
-            Dim retVal As ElveRix.lmsservice.getSearchTypeResponse = CType(Me,ElveRix.lmsservice.ServiceSoap).getSearchType(inValue)
+        Public Function getSearchType() As lmsservice.SearchTypePairs()
+            Dim inValue As lmsservice.getSearchTypeRequest = New lmsservice.getSearchTypeRequest()
+            inValue.Body = New lmsservice.getSearchTypeRequestBody()
+            Dim retVal As lmsservice.getSearchTypeResponse = CType(Me,lmsservice.ServiceSoap).getSearchType(inValue)
             Return retVal.Body.getSearchTypeResult
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BegingetSearchType(ByVal request As ElveRix.lmsservice.getSearchTypeRequest, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.lmsservice.ServiceSoap.BegingetSearchType
+        Public Function BegingetSearchType(ByVal request As lmsservice.getSearchTypeRequest, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements lmsservice.ServiceSoap.BegingetSearchType
             Return MyBase.Channel.BegingetSearchType(request, callback, asyncState)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
         Public Function BegingetSearchType(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult
-            Dim inValue As ElveRix.lmsservice.getSearchTypeRequest = New ElveRix.lmsservice.getSearchTypeRequest()
-            inValue.Body = New ElveRix.lmsservice.getSearchTypeRequestBody()
-            Return CType(Me,ElveRix.lmsservice.ServiceSoap).BegingetSearchType(inValue, callback, asyncState)
+            Dim inValue As lmsservice.getSearchTypeRequest = New lmsservice.getSearchTypeRequest()
+            inValue.Body = New lmsservice.getSearchTypeRequestBody()
+            Return CType(Me,lmsservice.ServiceSoap).BegingetSearchType(inValue, callback, asyncState)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Function lmsservice_ServiceSoap_EndgetSearchType(ByVal result As System.IAsyncResult) As ElveRix.lmsservice.getSearchTypeResponse Implements ElveRix.lmsservice.ServiceSoap.EndgetSearchType
+        Function lmsservice_ServiceSoap_EndgetSearchType(ByVal result As System.IAsyncResult) As lmsservice.getSearchTypeResponse Implements lmsservice.ServiceSoap.EndgetSearchType
             Return MyBase.Channel.EndgetSearchType(result)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function EndgetSearchType(ByVal result As System.IAsyncResult) As ElveRix.SearchTypePairs()
-            Dim retVal As ElveRix.lmsservice.getSearchTypeResponse = CType(Me,ElveRix.lmsservice.ServiceSoap).EndgetSearchType(result)
+        Public Function EndgetSearchType(ByVal result As System.IAsyncResult) As lmsservice.SearchTypePairs()
+            Dim retVal As lmsservice.getSearchTypeResponse = CType(Me,lmsservice.ServiceSoap).EndgetSearchType(result)
             Return retVal.Body.getSearchTypeResult
         End Function
         
@@ -888,14 +888,14 @@ Namespace lmsservice
         ''' The list is placed as the single element of e.Results.
         ''' </summary>
         Private Function OnEndgetSearchType(ByVal result As System.IAsyncResult) As Object()
-            Dim retVal() As ElveRix.SearchTypePairs = Me.EndgetSearchType(result)
+            Dim retVal() As lmsservice.SearchTypePairs = Me.EndgetSearchType(result)
             Return New Object() {retVal}
         End Function
         
         Private Sub OngetSearchTypeCompleted(ByVal state As Object)
             If (Not (Me.getSearchTypeCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs)
-                RaiseEvent getSearchTypeCompleted(Me, New ElveRix.lmsservice.getSearchTypeCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
+                Dim e As System.ServiceModel.ClientBase(Of lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of lmsservice.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                RaiseEvent getSearchTypeCompleted(Me, New lmsservice.getSearchTypeCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
             End If
         End Sub
         

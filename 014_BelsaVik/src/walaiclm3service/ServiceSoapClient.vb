@@ -9,8 +9,8 @@ Namespace walaiclm3service
     <System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")>  _
     Public Class ServiceSoapClient
-        Inherits System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap)
-        Implements ElveRix.walaiclm3service.ServiceSoap
+        Inherits System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap)
+        Implements walaiclm3service.ServiceSoap
 
         ''' <summary>
         ''' Cached delegates for the event-based asynchronous form. Each operation has a begin, an
@@ -198,7 +198,7 @@ Namespace walaiclm3service
 
         Public Event SearchKeywordTotalCompleted As System.EventHandler(Of SearchKeywordTotalCompletedEventArgs)
 
-        Public Function GetMaxBibid() As String Implements ElveRix.walaiclm3service.ServiceSoap.GetMaxBibid
+        Public Function GetMaxBibid() As String Implements walaiclm3service.ServiceSoap.GetMaxBibid
             ' Runs on the calling thread and blocks until the server replies. A communication
             ' failure is thrown here, and once the channel has faulted, later calls on this
             ' instance also throw, so a new client is needed. The value comes back as a String.
@@ -210,12 +210,12 @@ Namespace walaiclm3service
         ''' the methods still compile and work normally.
         ''' </summary>
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BeginGetMaxBibid(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.walaiclm3service.ServiceSoap.BeginGetMaxBibid
+        Public Function BeginGetMaxBibid(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements walaiclm3service.ServiceSoap.BeginGetMaxBibid
             Return MyBase.Channel.BeginGetMaxBibid(callback, asyncState)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function EndGetMaxBibid(ByVal result As System.IAsyncResult) As String Implements ElveRix.walaiclm3service.ServiceSoap.EndGetMaxBibid
+        Public Function EndGetMaxBibid(ByVal result As System.IAsyncResult) As String Implements walaiclm3service.ServiceSoap.EndGetMaxBibid
             ' result must be the IAsyncResult returned by BeginGetMaxBibid on this client.
             ' Exceptions from the server call surface here rather than in Begin.
             Return MyBase.Channel.EndGetMaxBibid(result)
@@ -241,7 +241,7 @@ Namespace walaiclm3service
                 ' The state posted back by InvokeAsync is the base class's
                 ' InvokeAsyncCompletedEventArgs. Error carries any exception thrown by the End
                 ' call, so the failure surfaces here rather than at the caller.
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                Dim e As System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
                 ' InvokeAsync captures the synchronization context current when GetMaxBibidAsync
                 ' was called. In Windows Forms, a call made on the UI thread therefore raises this
                 ' event back on the UI thread, so handlers may touch controls directly.
@@ -277,17 +277,17 @@ Namespace walaiclm3service
         ''' <summary>
         ''' Same blocking shape as GetMaxBibid, and the value is likewise a String.
         ''' </summary>
-        Public Function GetMaxItemid() As String Implements ElveRix.walaiclm3service.ServiceSoap.GetMaxItemid
+        Public Function GetMaxItemid() As String Implements walaiclm3service.ServiceSoap.GetMaxItemid
             Return MyBase.Channel.GetMaxItemid
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BeginGetMaxItemid(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.walaiclm3service.ServiceSoap.BeginGetMaxItemid
+        Public Function BeginGetMaxItemid(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements walaiclm3service.ServiceSoap.BeginGetMaxItemid
             Return MyBase.Channel.BeginGetMaxItemid(callback, asyncState)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function EndGetMaxItemid(ByVal result As System.IAsyncResult) As String Implements ElveRix.walaiclm3service.ServiceSoap.EndGetMaxItemid
+        Public Function EndGetMaxItemid(ByVal result As System.IAsyncResult) As String Implements walaiclm3service.ServiceSoap.EndGetMaxItemid
             Return MyBase.Channel.EndGetMaxItemid(result)
         End Function
 
@@ -302,7 +302,7 @@ Namespace walaiclm3service
 
         Private Sub OnGetMaxItemidCompleted(ByVal state As Object)
             If (Not (Me.GetMaxItemidCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                Dim e As System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
                 RaiseEvent GetMaxItemidCompleted(Me, New GetMaxItemidCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
             End If
         End Sub
@@ -324,17 +324,17 @@ Namespace walaiclm3service
             MyBase.InvokeAsync(Me.onBeginGetMaxItemidDelegate, Nothing, Me.onEndGetMaxItemidDelegate, Me.onGetMaxItemidCompletedDelegate, userState)
         End Sub
 
-        Public Function GetDataFromBibid(ByVal bibid As String) As System.Data.DataTable Implements ElveRix.walaiclm3service.ServiceSoap.GetDataFromBibid
+        Public Function GetDataFromBibid(ByVal bibid As String) As System.Data.DataTable Implements walaiclm3service.ServiceSoap.GetDataFromBibid
             Return MyBase.Channel.GetDataFromBibid(bibid)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BeginGetDataFromBibid(ByVal bibid As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.walaiclm3service.ServiceSoap.BeginGetDataFromBibid
+        Public Function BeginGetDataFromBibid(ByVal bibid As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements walaiclm3service.ServiceSoap.BeginGetDataFromBibid
             Return MyBase.Channel.BeginGetDataFromBibid(bibid, callback, asyncState)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function EndGetDataFromBibid(ByVal result As System.IAsyncResult) As System.Data.DataTable Implements ElveRix.walaiclm3service.ServiceSoap.EndGetDataFromBibid
+        Public Function EndGetDataFromBibid(ByVal result As System.IAsyncResult) As System.Data.DataTable Implements walaiclm3service.ServiceSoap.EndGetDataFromBibid
             Return MyBase.Channel.EndGetDataFromBibid(result)
         End Function
 
@@ -352,7 +352,7 @@ Namespace walaiclm3service
 
         Private Sub OnGetDataFromBibidCompleted(ByVal state As Object)
             If (Not (Me.GetDataFromBibidCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                Dim e As System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
                 RaiseEvent GetDataFromBibidCompleted(Me, New GetDataFromBibidCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
             End If
         End Sub
@@ -380,17 +380,17 @@ Namespace walaiclm3service
         ''' All five fields are sent as strings, so year travels as text rather than as a number.
         ''' The returned String is produced by the server.
         ''' </summary>
-        Public Function CheckRepeat(ByVal title As String, ByVal author As String, ByVal isbn As String, ByVal year As String, ByVal edition As String) As String Implements ElveRix.walaiclm3service.ServiceSoap.CheckRepeat
+        Public Function CheckRepeat(ByVal title As String, ByVal author As String, ByVal isbn As String, ByVal year As String, ByVal edition As String) As String Implements walaiclm3service.ServiceSoap.CheckRepeat
             Return MyBase.Channel.CheckRepeat(title, author, isbn, year, edition)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BeginCheckRepeat(ByVal title As String, ByVal author As String, ByVal isbn As String, ByVal year As String, ByVal edition As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.walaiclm3service.ServiceSoap.BeginCheckRepeat
+        Public Function BeginCheckRepeat(ByVal title As String, ByVal author As String, ByVal isbn As String, ByVal year As String, ByVal edition As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements walaiclm3service.ServiceSoap.BeginCheckRepeat
             Return MyBase.Channel.BeginCheckRepeat(title, author, isbn, year, edition, callback, asyncState)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function EndCheckRepeat(ByVal result As System.IAsyncResult) As String Implements ElveRix.walaiclm3service.ServiceSoap.EndCheckRepeat
+        Public Function EndCheckRepeat(ByVal result As System.IAsyncResult) As String Implements walaiclm3service.ServiceSoap.EndCheckRepeat
             Return MyBase.Channel.EndCheckRepeat(result)
         End Function
 
@@ -413,7 +413,7 @@ Namespace walaiclm3service
 
         Private Sub OnCheckRepeatCompleted(ByVal state As Object)
             If (Not (Me.CheckRepeatCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                Dim e As System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
                 RaiseEvent CheckRepeatCompleted(Me, New CheckRepeatCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
             End If
         End Sub
@@ -441,12 +441,12 @@ Namespace walaiclm3service
         ''' isRepeat, BIBID and repeatNote are both sent and returned. After the call they hold the
         ''' server's values, alongside the String return value.
         ''' </summary>
-        Public Function CheckMessageRepeat(ByVal title As String, ByVal author As String, ByVal isbn As String, ByVal year As String, ByVal edition As String, ByRef isRepeat As Boolean, ByRef BIBID As String, ByRef repeatNote As String) As String Implements ElveRix.walaiclm3service.ServiceSoap.CheckMessageRepeat
+        Public Function CheckMessageRepeat(ByVal title As String, ByVal author As String, ByVal isbn As String, ByVal year As String, ByVal edition As String, ByRef isRepeat As Boolean, ByRef BIBID As String, ByRef repeatNote As String) As String Implements walaiclm3service.ServiceSoap.CheckMessageRepeat
             Return MyBase.Channel.CheckMessageRepeat(title, author, isbn, year, edition, isRepeat, BIBID, repeatNote)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BeginCheckMessageRepeat(ByVal title As String, ByVal author As String, ByVal isbn As String, ByVal year As String, ByVal edition As String, ByRef isRepeat As Boolean, ByRef BIBID As String, ByRef repeatNote As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.walaiclm3service.ServiceSoap.BeginCheckMessageRepeat
+        Public Function BeginCheckMessageRepeat(ByVal title As String, ByVal author As String, ByVal isbn As String, ByVal year As String, ByVal edition As String, ByRef isRepeat As Boolean, ByRef BIBID As String, ByRef repeatNote As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements walaiclm3service.ServiceSoap.BeginCheckMessageRepeat
             Return MyBase.Channel.BeginCheckMessageRepeat(title, author, isbn, year, edition, isRepeat, BIBID, repeatNote, callback, asyncState)
         End Function
 
@@ -456,7 +456,7 @@ Namespace walaiclm3service
         ''' this client.
         ''' </summary>
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function EndCheckMessageRepeat(ByRef isRepeat As Boolean, ByRef BIBID As String, ByRef repeatNote As String, ByVal result As System.IAsyncResult) As String Implements ElveRix.walaiclm3service.ServiceSoap.EndCheckMessageRepeat
+        Public Function EndCheckMessageRepeat(ByRef isRepeat As Boolean, ByRef BIBID As String, ByRef repeatNote As String, ByVal result As System.IAsyncResult) As String Implements walaiclm3service.ServiceSoap.EndCheckMessageRepeat
             Return MyBase.Channel.EndCheckMessageRepeat(isRepeat, BIBID, repeatNote, result)
         End Function
 
@@ -498,7 +498,7 @@ Namespace walaiclm3service
             ' For this operation e.Results holds four values, not one, because the three outputs
             ' are packed ahead of the return value.
             If (Not (Me.CheckMessageRepeatCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                Dim e As System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
                 RaiseEvent CheckMessageRepeatCompleted(Me, New CheckMessageRepeatCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
             End If
         End Sub
@@ -530,17 +530,17 @@ Namespace walaiclm3service
         ''' <summary>
         ''' The server time arrives as a String, so any parsing is left to the caller.
         ''' </summary>
-        Public Function GetServerDateTime() As String Implements ElveRix.walaiclm3service.ServiceSoap.GetServerDateTime
+        Public Function GetServerDateTime() As String Implements walaiclm3service.ServiceSoap.GetServerDateTime
             Return MyBase.Channel.GetServerDateTime
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BeginGetServerDateTime(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.walaiclm3service.ServiceSoap.BeginGetServerDateTime
+        Public Function BeginGetServerDateTime(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements walaiclm3service.ServiceSoap.BeginGetServerDateTime
             Return MyBase.Channel.BeginGetServerDateTime(callback, asyncState)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function EndGetServerDateTime(ByVal result As System.IAsyncResult) As String Implements ElveRix.walaiclm3service.ServiceSoap.EndGetServerDateTime
+        Public Function EndGetServerDateTime(ByVal result As System.IAsyncResult) As String Implements walaiclm3service.ServiceSoap.EndGetServerDateTime
             Return MyBase.Channel.EndGetServerDateTime(result)
         End Function
 
@@ -555,7 +555,7 @@ Namespace walaiclm3service
 
         Private Sub OnGetServerDateTimeCompleted(ByVal state As Object)
             If (Not (Me.GetServerDateTimeCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                Dim e As System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
                 RaiseEvent GetServerDateTimeCompleted(Me, New GetServerDateTimeCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
             End If
         End Sub
@@ -581,17 +581,17 @@ Namespace walaiclm3service
         ''' Same shape as GetDataFromBibid, with bibid in and a DataTable out; only the server
         ''' operation differs.
         ''' </summary>
-        Public Function GetBibBasicInfo(ByVal bibid As String) As System.Data.DataTable Implements ElveRix.walaiclm3service.ServiceSoap.GetBibBasicInfo
+        Public Function GetBibBasicInfo(ByVal bibid As String) As System.Data.DataTable Implements walaiclm3service.ServiceSoap.GetBibBasicInfo
             Return MyBase.Channel.GetBibBasicInfo(bibid)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BeginGetBibBasicInfo(ByVal bibid As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.walaiclm3service.ServiceSoap.BeginGetBibBasicInfo
+        Public Function BeginGetBibBasicInfo(ByVal bibid As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements walaiclm3service.ServiceSoap.BeginGetBibBasicInfo
             Return MyBase.Channel.BeginGetBibBasicInfo(bibid, callback, asyncState)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function EndGetBibBasicInfo(ByVal result As System.IAsyncResult) As System.Data.DataTable Implements ElveRix.walaiclm3service.ServiceSoap.EndGetBibBasicInfo
+        Public Function EndGetBibBasicInfo(ByVal result As System.IAsyncResult) As System.Data.DataTable Implements walaiclm3service.ServiceSoap.EndGetBibBasicInfo
             Return MyBase.Channel.EndGetBibBasicInfo(result)
         End Function
 
@@ -607,7 +607,7 @@ Namespace walaiclm3service
 
         Private Sub OnGetBibBasicInfoCompleted(ByVal state As Object)
             If (Not (Me.GetBibBasicInfoCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                Dim e As System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
                 RaiseEvent GetBibBasicInfoCompleted(Me, New GetBibBasicInfoCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
             End If
         End Sub
@@ -632,17 +632,17 @@ Namespace walaiclm3service
         ''' <summary>
         ''' Same bibid-in, DataTable-out shape; the rows returned depend on the server operation.
         ''' </summary>
-        Public Function GetItemByBib(ByVal bibid As String) As System.Data.DataTable Implements ElveRix.walaiclm3service.ServiceSoap.GetItemByBib
+        Public Function GetItemByBib(ByVal bibid As String) As System.Data.DataTable Implements walaiclm3service.ServiceSoap.GetItemByBib
             Return MyBase.Channel.GetItemByBib(bibid)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BeginGetItemByBib(ByVal bibid As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.walaiclm3service.ServiceSoap.BeginGetItemByBib
+        Public Function BeginGetItemByBib(ByVal bibid As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements walaiclm3service.ServiceSoap.BeginGetItemByBib
             Return MyBase.Channel.BeginGetItemByBib(bibid, callback, asyncState)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function EndGetItemByBib(ByVal result As System.IAsyncResult) As System.Data.DataTable Implements ElveRix.walaiclm3service.ServiceSoap.EndGetItemByBib
+        Public Function EndGetItemByBib(ByVal result As System.IAsyncResult) As System.Data.DataTable Implements walaiclm3service.ServiceSoap.EndGetItemByBib
             Return MyBase.Channel.EndGetItemByBib(result)
         End Function
 
@@ -658,7 +658,7 @@ Namespace walaiclm3service
 
         Private Sub OnGetItemByBibCompleted(ByVal state As Object)
             If (Not (Me.GetItemByBibCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                Dim e As System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
                 RaiseEvent GetItemByBibCompleted(Me, New GetItemByBibCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
             End If
         End Sub
@@ -683,17 +683,17 @@ Namespace walaiclm3service
         ''' <summary>
         ''' Same bibid-in, DataTable-out shape as the two operations above.
         ''' </summary>
-        Public Function GetCallNoByBib(ByVal bibid As String) As System.Data.DataTable Implements ElveRix.walaiclm3service.ServiceSoap.GetCallNoByBib
+        Public Function GetCallNoByBib(ByVal bibid As String) As System.Data.DataTable Implements walaiclm3service.ServiceSoap.GetCallNoByBib
             Return MyBase.Channel.GetCallNoByBib(bibid)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BeginGetCallNoByBib(ByVal bibid As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.walaiclm3service.ServiceSoap.BeginGetCallNoByBib
+        Public Function BeginGetCallNoByBib(ByVal bibid As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements walaiclm3service.ServiceSoap.BeginGetCallNoByBib
             Return MyBase.Channel.BeginGetCallNoByBib(bibid, callback, asyncState)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function EndGetCallNoByBib(ByVal result As System.IAsyncResult) As System.Data.DataTable Implements ElveRix.walaiclm3service.ServiceSoap.EndGetCallNoByBib
+        Public Function EndGetCallNoByBib(ByVal result As System.IAsyncResult) As System.Data.DataTable Implements walaiclm3service.ServiceSoap.EndGetCallNoByBib
             Return MyBase.Channel.EndGetCallNoByBib(result)
         End Function
 
@@ -709,7 +709,7 @@ Namespace walaiclm3service
 
         Private Sub OnGetCallNoByBibCompleted(ByVal state As Object)
             If (Not (Me.GetCallNoByBibCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                Dim e As System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
                 RaiseEvent GetCallNoByBibCompleted(Me, New GetCallNoByBibCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
             End If
         End Sub
@@ -731,17 +731,17 @@ Namespace walaiclm3service
             MyBase.InvokeAsync(Me.onBeginGetCallNoByBibDelegate, New Object() {bibid}, Me.onEndGetCallNoByBibDelegate, Me.onGetCallNoByBibCompletedDelegate, userState)
         End Sub
 
-        Public Function GetItemExcludeMe(ByVal barcode As String, ByVal itemid As String) As System.Data.DataTable Implements ElveRix.walaiclm3service.ServiceSoap.GetItemExcludeMe
+        Public Function GetItemExcludeMe(ByVal barcode As String, ByVal itemid As String) As System.Data.DataTable Implements walaiclm3service.ServiceSoap.GetItemExcludeMe
             Return MyBase.Channel.GetItemExcludeMe(barcode, itemid)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BeginGetItemExcludeMe(ByVal barcode As String, ByVal itemid As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.walaiclm3service.ServiceSoap.BeginGetItemExcludeMe
+        Public Function BeginGetItemExcludeMe(ByVal barcode As String, ByVal itemid As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements walaiclm3service.ServiceSoap.BeginGetItemExcludeMe
             Return MyBase.Channel.BeginGetItemExcludeMe(barcode, itemid, callback, asyncState)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function EndGetItemExcludeMe(ByVal result As System.IAsyncResult) As System.Data.DataTable Implements ElveRix.walaiclm3service.ServiceSoap.EndGetItemExcludeMe
+        Public Function EndGetItemExcludeMe(ByVal result As System.IAsyncResult) As System.Data.DataTable Implements walaiclm3service.ServiceSoap.EndGetItemExcludeMe
             Return MyBase.Channel.EndGetItemExcludeMe(result)
         End Function
 
@@ -760,7 +760,7 @@ Namespace walaiclm3service
 
         Private Sub OnGetItemExcludeMeCompleted(ByVal state As Object)
             If (Not (Me.GetItemExcludeMeCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                Dim e As System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
                 RaiseEvent GetItemExcludeMeCompleted(Me, New GetItemExcludeMeCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
             End If
         End Sub
@@ -785,17 +785,17 @@ Namespace walaiclm3service
         ''' <summary>
         ''' accomList is sent as a whole array together with the call.
         ''' </summary>
-        Public Function GetAccompany(ByVal accomList() As String) As System.Data.DataTable Implements ElveRix.walaiclm3service.ServiceSoap.GetAccompany
+        Public Function GetAccompany(ByVal accomList() As String) As System.Data.DataTable Implements walaiclm3service.ServiceSoap.GetAccompany
             Return MyBase.Channel.GetAccompany(accomList)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BeginGetAccompany(ByVal accomList() As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.walaiclm3service.ServiceSoap.BeginGetAccompany
+        Public Function BeginGetAccompany(ByVal accomList() As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements walaiclm3service.ServiceSoap.BeginGetAccompany
             Return MyBase.Channel.BeginGetAccompany(accomList, callback, asyncState)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function EndGetAccompany(ByVal result As System.IAsyncResult) As System.Data.DataTable Implements ElveRix.walaiclm3service.ServiceSoap.EndGetAccompany
+        Public Function EndGetAccompany(ByVal result As System.IAsyncResult) As System.Data.DataTable Implements walaiclm3service.ServiceSoap.EndGetAccompany
             Return MyBase.Channel.EndGetAccompany(result)
         End Function
 
@@ -813,7 +813,7 @@ Namespace walaiclm3service
 
         Private Sub OnGetAccompanyCompleted(ByVal state As Object)
             If (Not (Me.GetAccompanyCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                Dim e As System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
                 RaiseEvent GetAccompanyCompleted(Me, New GetAccompanyCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
             End If
         End Sub
@@ -839,17 +839,17 @@ Namespace walaiclm3service
             MyBase.InvokeAsync(Me.onBeginGetAccompanyDelegate, New Object() {accomList}, Me.onEndGetAccompanyDelegate, Me.onGetAccompanyCompletedDelegate, userState)
         End Sub
 
-        Public Function ExistBarcode(ByVal barcode As String) As Boolean Implements ElveRix.walaiclm3service.ServiceSoap.ExistBarcode
+        Public Function ExistBarcode(ByVal barcode As String) As Boolean Implements walaiclm3service.ServiceSoap.ExistBarcode
             Return MyBase.Channel.ExistBarcode(barcode)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BeginExistBarcode(ByVal barcode As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.walaiclm3service.ServiceSoap.BeginExistBarcode
+        Public Function BeginExistBarcode(ByVal barcode As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements walaiclm3service.ServiceSoap.BeginExistBarcode
             Return MyBase.Channel.BeginExistBarcode(barcode, callback, asyncState)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function EndExistBarcode(ByVal result As System.IAsyncResult) As Boolean Implements ElveRix.walaiclm3service.ServiceSoap.EndExistBarcode
+        Public Function EndExistBarcode(ByVal result As System.IAsyncResult) As Boolean Implements walaiclm3service.ServiceSoap.EndExistBarcode
             Return MyBase.Channel.EndExistBarcode(result)
         End Function
 
@@ -866,7 +866,7 @@ Namespace walaiclm3service
 
         Private Sub OnExistBarcodeCompleted(ByVal state As Object)
             If (Not (Me.ExistBarcodeCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                Dim e As System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
                 RaiseEvent ExistBarcodeCompleted(Me, New ExistBarcodeCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
             End If
         End Sub
@@ -892,17 +892,17 @@ Namespace walaiclm3service
         ''' ds, username and locationid go to the server in one call. The return is a String whose
         ''' content the server decides.
         ''' </summary>
-        Public Function CreateBib(ByVal ds As System.Data.DataSet, ByVal username As String, ByVal locationid As String) As String Implements ElveRix.walaiclm3service.ServiceSoap.CreateBib
+        Public Function CreateBib(ByVal ds As System.Data.DataSet, ByVal username As String, ByVal locationid As String) As String Implements walaiclm3service.ServiceSoap.CreateBib
             Return MyBase.Channel.CreateBib(ds, username, locationid)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BeginCreateBib(ByVal ds As System.Data.DataSet, ByVal username As String, ByVal locationid As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.walaiclm3service.ServiceSoap.BeginCreateBib
+        Public Function BeginCreateBib(ByVal ds As System.Data.DataSet, ByVal username As String, ByVal locationid As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements walaiclm3service.ServiceSoap.BeginCreateBib
             Return MyBase.Channel.BeginCreateBib(ds, username, locationid, callback, asyncState)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function EndCreateBib(ByVal result As System.IAsyncResult) As String Implements ElveRix.walaiclm3service.ServiceSoap.EndCreateBib
+        Public Function EndCreateBib(ByVal result As System.IAsyncResult) As String Implements walaiclm3service.ServiceSoap.EndCreateBib
             Return MyBase.Channel.EndCreateBib(result)
         End Function
 
@@ -922,7 +922,7 @@ Namespace walaiclm3service
 
         Private Sub OnCreateBibCompleted(ByVal state As Object)
             If (Not (Me.CreateBibCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                Dim e As System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
                 RaiseEvent CreateBibCompleted(Me, New CreateBibCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
             End If
         End Sub
@@ -949,17 +949,17 @@ Namespace walaiclm3service
         ''' The ItemPart and accomList arguments are serialized along with the three strings. The
         ''' Boolean result is whatever the server reports.
         ''' </summary>
-        Public Function AddItem(ByVal bibid As String, ByVal username As String, ByVal acctag As String, ByVal itm As ElveRix.walaiclm3service.ItemPart, ByVal accomList() As String) As Boolean Implements ElveRix.walaiclm3service.ServiceSoap.AddItem
+        Public Function AddItem(ByVal bibid As String, ByVal username As String, ByVal acctag As String, ByVal itm As walaiclm3service.ItemPart, ByVal accomList() As String) As Boolean Implements walaiclm3service.ServiceSoap.AddItem
             Return MyBase.Channel.AddItem(bibid, username, acctag, itm, accomList)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BeginAddItem(ByVal bibid As String, ByVal username As String, ByVal acctag As String, ByVal itm As ElveRix.walaiclm3service.ItemPart, ByVal accomList() As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.walaiclm3service.ServiceSoap.BeginAddItem
+        Public Function BeginAddItem(ByVal bibid As String, ByVal username As String, ByVal acctag As String, ByVal itm As walaiclm3service.ItemPart, ByVal accomList() As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements walaiclm3service.ServiceSoap.BeginAddItem
             Return MyBase.Channel.BeginAddItem(bibid, username, acctag, itm, accomList, callback, asyncState)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function EndAddItem(ByVal result As System.IAsyncResult) As Boolean Implements ElveRix.walaiclm3service.ServiceSoap.EndAddItem
+        Public Function EndAddItem(ByVal result As System.IAsyncResult) As Boolean Implements walaiclm3service.ServiceSoap.EndAddItem
             Return MyBase.Channel.EndAddItem(result)
         End Function
 
@@ -969,7 +969,7 @@ Namespace walaiclm3service
             Dim acctag As String = CType(inValues(2),String)
             ' Index 3 holds the ItemPart and index 4 the String() array. The three strings before
             ' them keep the order bibid, username, acctag.
-            Dim itm As ElveRix.walaiclm3service.ItemPart = CType(inValues(3),ElveRix.walaiclm3service.ItemPart)
+            Dim itm As walaiclm3service.ItemPart = CType(inValues(3),walaiclm3service.ItemPart)
             Dim accomList() As String = CType(inValues(4),String())
             Return Me.BeginAddItem(bibid, username, acctag, itm, accomList, callback, asyncState)
         End Function
@@ -981,16 +981,16 @@ Namespace walaiclm3service
 
         Private Sub OnAddItemCompleted(ByVal state As Object)
             If (Not (Me.AddItemCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                Dim e As System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
                 RaiseEvent AddItemCompleted(Me, New AddItemCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
             End If
         End Sub
 
-        Public Overloads Sub AddItemAsync(ByVal bibid As String, ByVal username As String, ByVal acctag As String, ByVal itm As ElveRix.walaiclm3service.ItemPart, ByVal accomList() As String)
+        Public Overloads Sub AddItemAsync(ByVal bibid As String, ByVal username As String, ByVal acctag As String, ByVal itm As walaiclm3service.ItemPart, ByVal accomList() As String)
             Me.AddItemAsync(bibid, username, acctag, itm, accomList, Nothing)
         End Sub
 
-        Public Overloads Sub AddItemAsync(ByVal bibid As String, ByVal username As String, ByVal acctag As String, ByVal itm As ElveRix.walaiclm3service.ItemPart, ByVal accomList() As String, ByVal userState As Object)
+        Public Overloads Sub AddItemAsync(ByVal bibid As String, ByVal username As String, ByVal acctag As String, ByVal itm As walaiclm3service.ItemPart, ByVal accomList() As String, ByVal userState As Object)
             If (Me.onBeginAddItemDelegate Is Nothing) Then
                 Me.onBeginAddItemDelegate = AddressOf Me.OnBeginAddItem
             End If
@@ -1009,17 +1009,17 @@ Namespace walaiclm3service
         ''' AddIndex returns no value. The synchronous call completes when the channel call returns,
         ''' and any failure it reports is thrown here.
         ''' </summary>
-        Public Sub AddIndex(ByVal isnew As Boolean, ByVal bibid As String, ByVal ds As System.Data.DataSet) Implements ElveRix.walaiclm3service.ServiceSoap.AddIndex
+        Public Sub AddIndex(ByVal isnew As Boolean, ByVal bibid As String, ByVal ds As System.Data.DataSet) Implements walaiclm3service.ServiceSoap.AddIndex
             MyBase.Channel.AddIndex(isnew, bibid, ds)
         End Sub
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BeginAddIndex(ByVal isnew As Boolean, ByVal bibid As String, ByVal ds As System.Data.DataSet, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.walaiclm3service.ServiceSoap.BeginAddIndex
+        Public Function BeginAddIndex(ByVal isnew As Boolean, ByVal bibid As String, ByVal ds As System.Data.DataSet, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements walaiclm3service.ServiceSoap.BeginAddIndex
             Return MyBase.Channel.BeginAddIndex(isnew, bibid, ds, callback, asyncState)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Sub EndAddIndex(ByVal result As System.IAsyncResult) Implements ElveRix.walaiclm3service.ServiceSoap.EndAddIndex
+        Public Sub EndAddIndex(ByVal result As System.IAsyncResult) Implements walaiclm3service.ServiceSoap.EndAddIndex
             MyBase.Channel.EndAddIndex(result)
         End Sub
 
@@ -1040,7 +1040,7 @@ Namespace walaiclm3service
 
         Private Sub OnAddIndexCompleted(ByVal state As Object)
             If (Not (Me.AddIndexCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                Dim e As System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
                 ' Only the error, the cancellation flag and the user state are forwarded. A
                 ' handler can tell that AddIndex failed only by checking Error, because nothing
                 ' else signals it.
@@ -1072,17 +1072,17 @@ Namespace walaiclm3service
         ''' locationid, keyword and searchtype, returns the count to page through. For example, a
         ''' total of 45 with rowperpage 20 needs 3 pages (45 / 20 rounded up).
         ''' </summary>
-        Public Function SearchKeyword(ByVal locationid As String, ByVal keyword As String, ByVal searchtype As String, ByVal pageno As Integer, ByVal rowperpage As Integer) As System.Data.DataTable Implements ElveRix.walaiclm3service.ServiceSoap.SearchKeyword
+        Public Function SearchKeyword(ByVal locationid As String, ByVal keyword As String, ByVal searchtype As String, ByVal pageno As Integer, ByVal rowperpage As Integer) As System.Data.DataTable Implements walaiclm3service.ServiceSoap.SearchKeyword
             Return MyBase.Channel.SearchKeyword(locationid, keyword, searchtype, pageno, rowperpage)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BeginSearchKeyword(ByVal locationid As String, ByVal keyword As String, ByVal searchtype As String, ByVal pageno As Integer, ByVal rowperpage As Integer, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.walaiclm3service.ServiceSoap.BeginSearchKeyword
+        Public Function BeginSearchKeyword(ByVal locationid As String, ByVal keyword As String, ByVal searchtype As String, ByVal pageno As Integer, ByVal rowperpage As Integer, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements walaiclm3service.ServiceSoap.BeginSearchKeyword
             Return MyBase.Channel.BeginSearchKeyword(locationid, keyword, searchtype, pageno, rowperpage, callback, asyncState)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function EndSearchKeyword(ByVal result As System.IAsyncResult) As System.Data.DataTable Implements ElveRix.walaiclm3service.ServiceSoap.EndSearchKeyword
+        Public Function EndSearchKeyword(ByVal result As System.IAsyncResult) As System.Data.DataTable Implements walaiclm3service.ServiceSoap.EndSearchKeyword
             Return MyBase.Channel.EndSearchKeyword(result)
         End Function
 
@@ -1104,7 +1104,7 @@ Namespace walaiclm3service
 
         Private Sub OnSearchKeywordCompleted(ByVal state As Object)
             If (Not (Me.SearchKeywordCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                Dim e As System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
                 RaiseEvent SearchKeywordCompleted(Me, New SearchKeywordCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
             End If
         End Sub
@@ -1132,17 +1132,17 @@ Namespace walaiclm3service
         ''' Call this with the same three arguments as the SearchKeyword calls it pages; otherwise
         ''' the page count will not match the rows returned.
         ''' </summary>
-        Public Function SearchKeywordTotal(ByVal locationid As String, ByVal keyword As String, ByVal searchtype As String) As Integer Implements ElveRix.walaiclm3service.ServiceSoap.SearchKeywordTotal
+        Public Function SearchKeywordTotal(ByVal locationid As String, ByVal keyword As String, ByVal searchtype As String) As Integer Implements walaiclm3service.ServiceSoap.SearchKeywordTotal
             Return MyBase.Channel.SearchKeywordTotal(locationid, keyword, searchtype)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BeginSearchKeywordTotal(ByVal locationid As String, ByVal keyword As String, ByVal searchtype As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.walaiclm3service.ServiceSoap.BeginSearchKeywordTotal
+        Public Function BeginSearchKeywordTotal(ByVal locationid As String, ByVal keyword As String, ByVal searchtype As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements walaiclm3service.ServiceSoap.BeginSearchKeywordTotal
             Return MyBase.Channel.BeginSearchKeywordTotal(locationid, keyword, searchtype, callback, asyncState)
         End Function
 
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function EndSearchKeywordTotal(ByVal result As System.IAsyncResult) As Integer Implements ElveRix.walaiclm3service.ServiceSoap.EndSearchKeywordTotal
+        Public Function EndSearchKeywordTotal(ByVal result As System.IAsyncResult) As Integer Implements walaiclm3service.ServiceSoap.EndSearchKeywordTotal
             Return MyBase.Channel.EndSearchKeywordTotal(result)
         End Function
 
@@ -1161,7 +1161,7 @@ Namespace walaiclm3service
 
         Private Sub OnSearchKeywordTotalCompleted(ByVal state As Object)
             If (Not (Me.SearchKeywordTotalCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                Dim e As System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of walaiclm3service.ServiceSoap).InvokeAsyncCompletedEventArgs)
                 RaiseEvent SearchKeywordTotalCompleted(Me, New SearchKeywordTotalCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
             End If
         End Sub

@@ -29,7 +29,7 @@ Namespace lmsservice
         ''' the enum's zero value.
         ''' </summary>
         <System.Runtime.Serialization.DataMemberAttribute(Order:=3)>  _
-        Public recType As ElveRix.lmsservice.RecordType
+        Public recType As lmsservice.RecordType
         
         ''' <summary>
         ''' err and repeat also travel with the request. When they are Nothing they are left out.
@@ -47,7 +47,7 @@ Namespace lmsservice
         ''' <summary>
         ''' The parameters follow the same sequence as the Order values.
         ''' </summary>
-        Public Sub New(ByVal sessionid As String, ByVal locationid As String, ByVal marcRecord() As Byte, ByVal recType As ElveRix.lmsservice.RecordType, ByVal err As String, ByVal repeat As String)
+        Public Sub New(ByVal sessionid As String, ByVal locationid As String, ByVal marcRecord() As Byte, ByVal recType As lmsservice.RecordType, ByVal err As String, ByVal repeat As String)
             MyBase.New
             Me.sessionid = sessionid
             Me.locationid = locationid
@@ -104,7 +104,7 @@ Namespace lmsservice
     Public Class getUCBibRequestBody
         
         <System.Runtime.Serialization.DataMemberAttribute(Order:=0)>  _
-        Public searchtype As ElveRix.lmsservice.SearchType
+        Public searchtype As lmsservice.SearchType
         
         <System.Runtime.Serialization.DataMemberAttribute(EmitDefaultValue:=false, Order:=1)>  _
         Public keyword As String
@@ -113,7 +113,7 @@ Namespace lmsservice
         Public locationPrefix As String
         
         <System.Runtime.Serialization.DataMemberAttribute(Order:=3)>  _
-        Public rectype As ElveRix.lmsservice.RecordType
+        Public rectype As lmsservice.RecordType
         
         ''' <summary>
         ''' pageno, perpage and totalRecord are always sent, so leaving them unset sends 0 rather
@@ -132,7 +132,7 @@ Namespace lmsservice
             MyBase.New
         End Sub
         
-        Public Sub New(ByVal searchtype As ElveRix.lmsservice.SearchType, ByVal keyword As String, ByVal locationPrefix As String, ByVal rectype As ElveRix.lmsservice.RecordType, ByVal pageno As Integer, ByVal perpage As Integer, ByVal totalRecord As Integer)
+        Public Sub New(ByVal searchtype As lmsservice.SearchType, ByVal keyword As String, ByVal locationPrefix As String, ByVal rectype As lmsservice.RecordType, ByVal pageno As Integer, ByVal perpage As Integer, ByVal totalRecord As Integer)
             MyBase.New
             Me.searchtype = searchtype
             Me.keyword = keyword
@@ -221,13 +221,13 @@ Namespace lmsservice
         '''<summary>
         '''把結果取回，由陣列格式取出
         '''</summary>
-        Public ReadOnly Property recType() As ElveRix.lmsservice.RecordType
+        Public ReadOnly Property recType() As lmsservice.RecordType
             Get
                 ' The out values recType, err and repeat sit at indexes 0 to 2, and the Boolean
                 ' return value comes last at index 3. A wrong index returns another field or
                 ' throws InvalidCastException.
                 Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),ElveRix.lmsservice.RecordType)
+                Return CType(Me.results(0),lmsservice.RecordType)
             End Get
         End Property
         
@@ -332,10 +332,10 @@ Namespace lmsservice
         '''<summary>
         '''把結果取回，由陣列格式取出
         '''</summary>
-        Public ReadOnly Property Result() As ElveRix.lmsservice.BibData()
+        Public ReadOnly Property Result() As lmsservice.BibData()
             Get
                 Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(1),ElveRix.lmsservice.BibData())
+                Return CType(Me.results(1),lmsservice.BibData())
             End Get
         End Property
     End Class
@@ -358,10 +358,10 @@ Namespace lmsservice
         '''<summary>
         '''把結果取回，由陣列格式取出
         '''</summary>
-        Public ReadOnly Property Result() As ElveRix.lmsservice.SearchTypePairs()
+        Public ReadOnly Property Result() As lmsservice.SearchTypePairs()
             Get
                 Me.RaiseExceptionIfNecessary
-                Return CType(Me.results(0),ElveRix.lmsservice.SearchTypePairs())
+                Return CType(Me.results(0),lmsservice.SearchTypePairs())
             End Get
         End Property
     End Class
