@@ -50,6 +50,9 @@ Public Class MarcDictionarySet
         Public Sub AddTagRow(row As TagRow)
             Rows.Add(row)
         End Sub
+        Public Function AddTagRow(tagID As String, tagName As String, repeatable As Boolean, description As String) As TagRow
+            Return CType(Rows.Add(tagID, tagName, repeatable, description), TagRow)
+        End Function
     End Class
 
     Public Class TagRow
@@ -89,6 +92,12 @@ Public Class MarcDictionarySet
                 Me("Description") = value
             End Set
         End Property
+        ''' <summary>The tag, as LibAnalyzer names it.</summary>
+        Public ReadOnly Property ID As String
+            Get
+                Return TagID
+            End Get
+        End Property
     End Class
 
     Public Class SubfieldDataTable
@@ -102,6 +111,9 @@ Public Class MarcDictionarySet
         Public Sub AddSubfieldRow(row As SubfieldRow)
             Rows.Add(row)
         End Sub
+        Public Function AddSubfieldRow(tagID As String, subfield As String, repeatable As Boolean, description As String) As SubfieldRow
+            Return CType(Rows.Add(tagID, subfield, repeatable, description), SubfieldRow)
+        End Function
     End Class
 
     Public Class SubfieldRow
@@ -141,6 +153,12 @@ Public Class MarcDictionarySet
                 Me("Description") = value
             End Set
         End Property
+        ''' <summary>The subfield code, as LibAnalyzer names it.</summary>
+        Public ReadOnly Property SubfieldID As String
+            Get
+                Return Subfield
+            End Get
+        End Property
     End Class
 
     Public Class IndicatorDataTable
@@ -154,6 +172,9 @@ Public Class MarcDictionarySet
         Public Sub AddIndicatorRow(row As IndicatorRow)
             Rows.Add(row)
         End Sub
+        Public Function AddIndicatorRow(tagID As String, indicatorNo As Integer, indicatorCode As String, description As String) As IndicatorRow
+            Return CType(Rows.Add(tagID, indicatorNo, indicatorCode, description), IndicatorRow)
+        End Function
     End Class
 
     Public Class IndicatorRow
@@ -193,6 +214,27 @@ Public Class MarcDictionarySet
                 Me("Description") = value
             End Set
         End Property
+        ''' <summary>LibAnalyzer's names: the position, the code, and the code for position 1 or 2.</summary>
+        Public ReadOnly Property No As Integer
+            Get
+                Return IndicatorNo
+            End Get
+        End Property
+        Public ReadOnly Property Name As String
+            Get
+                Return IndicatorCode
+            End Get
+        End Property
+        Public ReadOnly Property Indicator1 As String
+            Get
+                Return If(IndicatorNo = 1, IndicatorCode, Nothing)
+            End Get
+        End Property
+        Public ReadOnly Property Indicator2 As String
+            Get
+                Return If(IndicatorNo = 2, IndicatorCode, Nothing)
+            End Get
+        End Property
     End Class
 End Class
 
@@ -227,13 +269,19 @@ Public Class dsCatalog
     Public Class MARCDataTable
         Inherits TypedMarcTable(Of MARCRow)
         Public Sub New()
-            MyBase.New("MARC", "TagID", GetType(String), "Indicator1", GetType(String), "Indicator2", GetType(String), "Subfield", GetType(String))
+            MyBase.New("MARC", "TagID", GetType(String), "Indicator1", GetType(String), "Indicator2", GetType(String), "Subfield", GetType(String), "Seq", GetType(Integer))
         End Sub
         Public Function NewMARCRow() As MARCRow
             Return CType(NewRow(), MARCRow)
         End Function
         Public Sub AddMARCRow(row As MARCRow)
             Rows.Add(row)
+        End Sub
+        Public Function AddMARCRow(tagID As String, indicator1 As String, indicator2 As String, subfield As String, seq As Integer) As MARCRow
+            Return CType(Rows.Add(tagID, indicator1, indicator2, subfield, seq), MARCRow)
+        End Function
+        Public Sub RemoveMARCRow(row As MARCRow)
+            Rows.Remove(row)
         End Sub
     End Class
 
@@ -322,6 +370,9 @@ Public Class dsCatalog
         Public Sub AddLanguageRow(row As LanguageRow)
             Rows.Add(row)
         End Sub
+        Public Function AddLanguageRow(langCode As String, langNameThai As String, langNameEng As String) As LanguageRow
+            Return CType(Rows.Add(langCode, langNameThai, langNameEng), LanguageRow)
+        End Function
     End Class
 
     Public Class LanguageRow
@@ -353,6 +404,12 @@ Public Class dsCatalog
                 Me("LangNameEng") = value
             End Set
         End Property
+        ''' <summary>The language code, as LibAnalyzer names it.</summary>
+        Public ReadOnly Property Code As String
+            Get
+                Return LangCode
+            End Get
+        End Property
     End Class
 
     Public Class CountryDataTable
@@ -366,6 +423,9 @@ Public Class dsCatalog
         Public Sub AddCountryRow(row As CountryRow)
             Rows.Add(row)
         End Sub
+        Public Function AddCountryRow(countryCode As String, countryNameThai As String, countryNameEng As String) As CountryRow
+            Return CType(Rows.Add(countryCode, countryNameThai, countryNameEng), CountryRow)
+        End Function
     End Class
 
     Public Class CountryRow
@@ -396,6 +456,12 @@ Public Class dsCatalog
             Set(value As String)
                 Me("CountryNameEng") = value
             End Set
+        End Property
+        ''' <summary>The country code, as LibAnalyzer names it.</summary>
+        Public ReadOnly Property Code As String
+            Get
+                Return CountryCode
+            End Get
         End Property
     End Class
 End Class
