@@ -28,6 +28,7 @@ Public Class BibElement
     Public Author As String = ""
     Public Edition As List(Of String) = New List(Of String)
     Public Publication As List(Of String) = New List(Of String)
+    Public MaterialType As MaterialType = MaterialType.Unknown
 End Class
 Public Class IsnFormat
     Property OriginalData As String

@@ -50,7 +50,7 @@ Partial Public Class libAnalyze
                         End Select
                         ' The input is a single character, so an unanchored pattern still acts as
                         ' a whole-value match.
-                        If Not Regex.IsMatch(marc.Subfield.ToCharArray(i), pattern(i)) Then
+                        If Not Regex.IsMatch(marc.Subfield.ToCharArray()(i), pattern(i)) Then
                             errors.Add("leader ตำแหน่งที่ " & i.ToString("00") & " ข้อมูลไม่ถูกต้อง")
                         End If
                         'ตำแหน่งที่ 18
@@ -60,12 +60,12 @@ Partial Public Class libAnalyze
                             ' Both checks can report the same message, which the final Distinct
                             ' collapses.
                             If libConfig.RDAFormat AndAlso isRDA Then
-                                If marc.Subfield.ToCharArray(i) = "i" Then
+                                If marc.Subfield.ToCharArray()(i) = "i" Then
                                 Else
                                     errors.Add("leader ตำแหน่งที่ " & i.ToString("00") & " ข้อมูลไม่ถูกต้อง")
                                 End If
                             Else
-                                If marc.Subfield.ToCharArray(i) = "i" Then
+                                If marc.Subfield.ToCharArray()(i) = "i" Then
                                     errors.Add("leader ตำแหน่งที่ " & i.ToString("00") & " ข้อมูลไม่ถูกต้อง")
                                 End If
                             End If

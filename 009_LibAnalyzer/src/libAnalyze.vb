@@ -115,6 +115,7 @@ Partial Public Class libAnalyze
         If isOneRecord Then Return errors.Count = 0
         '========================== 3. สร้างชุดข้อมูลมาตรฐาน ========================== 
         Dim bibElement As BibElement = getElement(marcDict, errors)
+        bibElement.MaterialType = _matType
 
         If errors.Count > 0 Then
             recType = RecordType.Reject
