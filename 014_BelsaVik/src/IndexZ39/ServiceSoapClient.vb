@@ -6,8 +6,8 @@ Namespace IndexZ39
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
      System.Diagnostics.DebuggerStepThroughAttribute()>  _
     Partial Public Class ServiceSoapClient
-        Inherits System.ServiceModel.ClientBase(Of ElveRix.IndexZ39.ServiceSoap)
-        Implements ElveRix.IndexZ39.ServiceSoap
+        Inherits System.ServiceModel.ClientBase(Of ServiceSoap)
+        Implements ServiceSoap
         
         ''' <summary>
         ''' Each operation keeps three delegates for InvokeAsync: one starts the call, one finishes
@@ -86,19 +86,19 @@ Namespace IndexZ39
         
         Public Event SpecificUpdateCompleted As EventHandler(Of SpecificUpdateCompletedEventArgs)
         
-        Public Function getProcessStatus() As Boolean Implements ElveRix.IndexZ39.ServiceSoap.getProcessStatus
+        Public Function getProcessStatus() As Boolean Implements ServiceSoap.getProcessStatus
             ' The channel is opened on first use. Any communication or SOAP fault surfaces here as
             ' an exception; it is not turned into False.
             Return MyBase.Channel.getProcessStatus
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BegingetProcessStatus(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.IndexZ39.ServiceSoap.BegingetProcessStatus
+        Public Function BegingetProcessStatus(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ServiceSoap.BegingetProcessStatus
             Return MyBase.Channel.BegingetProcessStatus(callback, asyncState)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function EndgetProcessStatus(ByVal result As System.IAsyncResult) As Boolean Implements ElveRix.IndexZ39.ServiceSoap.EndgetProcessStatus
+        Public Function EndgetProcessStatus(ByVal result As System.IAsyncResult) As Boolean Implements ServiceSoap.EndgetProcessStatus
             Return MyBase.Channel.EndgetProcessStatus(result)
         End Function
         
@@ -119,7 +119,7 @@ Namespace IndexZ39
             If (Not (Me.getProcessStatusCompletedEvent) Is Nothing) Then
                 ' state is always the args that ClientBase built from the End delegate's results,
                 ' or from the exception it caught.
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.IndexZ39.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.IndexZ39.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                Dim e As System.ServiceModel.ClientBase(Of ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ServiceSoap).InvokeAsyncCompletedEventArgs)
                 RaiseEvent getProcessStatusCompleted(Me, New getProcessStatusCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
             End If
         End Sub
@@ -146,17 +146,17 @@ Namespace IndexZ39
             MyBase.InvokeAsync(Me.onBegingetProcessStatusDelegate, Nothing, Me.onEndgetProcessStatusDelegate, Me.ongetProcessStatusCompletedDelegate, userState)
         End Sub
         
-        Public Sub startProcess() Implements ElveRix.IndexZ39.ServiceSoap.startProcess
+        Public Sub startProcess() Implements ServiceSoap.startProcess
             MyBase.Channel.startProcess
         End Sub
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BeginstartProcess(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.IndexZ39.ServiceSoap.BeginstartProcess
+        Public Function BeginstartProcess(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ServiceSoap.BeginstartProcess
             Return MyBase.Channel.BeginstartProcess(callback, asyncState)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Sub EndstartProcess(ByVal result As System.IAsyncResult) Implements ElveRix.IndexZ39.ServiceSoap.EndstartProcess
+        Public Sub EndstartProcess(ByVal result As System.IAsyncResult) Implements ServiceSoap.EndstartProcess
             MyBase.Channel.EndstartProcess(result)
         End Sub
         
@@ -173,7 +173,7 @@ Namespace IndexZ39
         
         Private Sub OnstartProcessCompleted(ByVal state As Object)
             If (Not (Me.startProcessCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.IndexZ39.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.IndexZ39.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                Dim e As System.ServiceModel.ClientBase(Of ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ServiceSoap).InvokeAsyncCompletedEventArgs)
                 RaiseEvent startProcessCompleted(Me, New System.ComponentModel.AsyncCompletedEventArgs(e.Error, e.Cancelled, e.UserState))
             End If
         End Sub
@@ -195,17 +195,17 @@ Namespace IndexZ39
             MyBase.InvokeAsync(Me.onBeginstartProcessDelegate, Nothing, Me.onEndstartProcessDelegate, Me.onstartProcessCompletedDelegate, userState)
         End Sub
         
-        Public Sub stopProcess() Implements ElveRix.IndexZ39.ServiceSoap.stopProcess
+        Public Sub stopProcess() Implements ServiceSoap.stopProcess
             MyBase.Channel.stopProcess
         End Sub
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BeginstopProcess(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.IndexZ39.ServiceSoap.BeginstopProcess
+        Public Function BeginstopProcess(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ServiceSoap.BeginstopProcess
             Return MyBase.Channel.BeginstopProcess(callback, asyncState)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Sub EndstopProcess(ByVal result As System.IAsyncResult) Implements ElveRix.IndexZ39.ServiceSoap.EndstopProcess
+        Public Sub EndstopProcess(ByVal result As System.IAsyncResult) Implements ServiceSoap.EndstopProcess
             MyBase.Channel.EndstopProcess(result)
         End Sub
         
@@ -220,7 +220,7 @@ Namespace IndexZ39
         
         Private Sub OnstopProcessCompleted(ByVal state As Object)
             If (Not (Me.stopProcessCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.IndexZ39.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.IndexZ39.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                Dim e As System.ServiceModel.ClientBase(Of ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ServiceSoap).InvokeAsyncCompletedEventArgs)
                 RaiseEvent stopProcessCompleted(Me, New System.ComponentModel.AsyncCompletedEventArgs(e.Error, e.Cancelled, e.UserState))
             End If
         End Sub
@@ -242,17 +242,17 @@ Namespace IndexZ39
             MyBase.InvokeAsync(Me.onBeginstopProcessDelegate, Nothing, Me.onEndstopProcessDelegate, Me.onstopProcessCompletedDelegate, userState)
         End Sub
         
-        Public Sub IndexProcess() Implements ElveRix.IndexZ39.ServiceSoap.IndexProcess
+        Public Sub IndexProcess() Implements ServiceSoap.IndexProcess
             MyBase.Channel.IndexProcess
         End Sub
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BeginIndexProcess(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.IndexZ39.ServiceSoap.BeginIndexProcess
+        Public Function BeginIndexProcess(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ServiceSoap.BeginIndexProcess
             Return MyBase.Channel.BeginIndexProcess(callback, asyncState)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Sub EndIndexProcess(ByVal result As System.IAsyncResult) Implements ElveRix.IndexZ39.ServiceSoap.EndIndexProcess
+        Public Sub EndIndexProcess(ByVal result As System.IAsyncResult) Implements ServiceSoap.EndIndexProcess
             MyBase.Channel.EndIndexProcess(result)
         End Sub
         
@@ -267,7 +267,7 @@ Namespace IndexZ39
         
         Private Sub OnIndexProcessCompleted(ByVal state As Object)
             If (Not (Me.IndexProcessCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.IndexZ39.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.IndexZ39.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                Dim e As System.ServiceModel.ClientBase(Of ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ServiceSoap).InvokeAsyncCompletedEventArgs)
                 RaiseEvent IndexProcessCompleted(Me, New System.ComponentModel.AsyncCompletedEventArgs(e.Error, e.Cancelled, e.UserState))
             End If
         End Sub
@@ -294,7 +294,7 @@ Namespace IndexZ39
         ''' use the String overload below, which builds the wrapper.
         ''' </summary>
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function IndexZ39_ServiceSoap_SpecificUpdate(ByVal request As ElveRix.IndexZ39.SpecificUpdateRequest) As ElveRix.IndexZ39.SpecificUpdateResponse Implements ElveRix.IndexZ39.ServiceSoap.SpecificUpdate
+        Public Function IndexZ39_ServiceSoap_SpecificUpdate(ByVal request As SpecificUpdateRequest) As SpecificUpdateResponse Implements ServiceSoap.SpecificUpdate
             Return MyBase.Channel.SpecificUpdate(request)
         End Function
         
@@ -304,34 +304,34 @@ Namespace IndexZ39
         ''' signatures and return types.
         ''' </summary>
         Public Function SpecificUpdate(ByVal bibid As String) As Boolean
-            Dim inValue As ElveRix.IndexZ39.SpecificUpdateRequest = New ElveRix.IndexZ39.SpecificUpdateRequest()
+            Dim inValue As SpecificUpdateRequest = New SpecificUpdateRequest()
             ' Body must be set before bibid. A new request has no body, so assigning bibid first
             ' would throw.
-            inValue.Body = New ElveRix.IndexZ39.SpecificUpdateRequestBody()
+            inValue.Body = New SpecificUpdateRequestBody()
             inValue.Body.bibid = bibid
             ' The cast to the interface is needed to reach the wrapped-request overload. Calling
             ' Me.SpecificUpdate would resolve to this String method instead.
-            Dim retVal As ElveRix.IndexZ39.SpecificUpdateResponse = CType(Me,ElveRix.IndexZ39.ServiceSoap).SpecificUpdate(inValue)
+            Dim retVal As SpecificUpdateResponse = CType(Me,ServiceSoap).SpecificUpdate(inValue)
             ' A response that comes back without a Body throws NullReferenceException here; it
             ' does not return False.
             Return retVal.Body.SpecificUpdateResult
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function IndexZ39_ServiceSoap_BeginSpecificUpdate(ByVal request As ElveRix.IndexZ39.SpecificUpdateRequest, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.IndexZ39.ServiceSoap.BeginSpecificUpdate
+        Public Function IndexZ39_ServiceSoap_BeginSpecificUpdate(ByVal request As SpecificUpdateRequest, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ServiceSoap.BeginSpecificUpdate
             Return MyBase.Channel.BeginSpecificUpdate(request, callback, asyncState)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
         Public Function BeginSpecificUpdate(ByVal bibid As String, ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult
-            Dim inValue As ElveRix.IndexZ39.SpecificUpdateRequest = New ElveRix.IndexZ39.SpecificUpdateRequest()
-            inValue.Body = New ElveRix.IndexZ39.SpecificUpdateRequestBody()
+            Dim inValue As SpecificUpdateRequest = New SpecificUpdateRequest()
+            inValue.Body = New SpecificUpdateRequestBody()
             inValue.Body.bibid = bibid
-            Return CType(Me,ElveRix.IndexZ39.ServiceSoap).BeginSpecificUpdate(inValue, callback, asyncState)
+            Return CType(Me,ServiceSoap).BeginSpecificUpdate(inValue, callback, asyncState)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function IndexZ39_ServiceSoap_EndSpecificUpdate(ByVal result As System.IAsyncResult) As ElveRix.IndexZ39.SpecificUpdateResponse Implements ElveRix.IndexZ39.ServiceSoap.EndSpecificUpdate
+        Public Function IndexZ39_ServiceSoap_EndSpecificUpdate(ByVal result As System.IAsyncResult) As SpecificUpdateResponse Implements ServiceSoap.EndSpecificUpdate
             Return MyBase.Channel.EndSpecificUpdate(result)
         End Function
         
@@ -339,7 +339,7 @@ Namespace IndexZ39
         Public Function EndSpecificUpdate(ByVal result As System.IAsyncResult) As Boolean
             ' This goes through the interface so that the wrapped response is unwrapped here. The
             ' same missing-Body rule applies as in the synchronous call.
-            Dim retVal As ElveRix.IndexZ39.SpecificUpdateResponse = CType(Me,ElveRix.IndexZ39.ServiceSoap).EndSpecificUpdate(result)
+            Dim retVal As SpecificUpdateResponse = CType(Me,ServiceSoap).EndSpecificUpdate(result)
             Return retVal.Body.SpecificUpdateResult
         End Function
         
@@ -359,7 +359,7 @@ Namespace IndexZ39
         
         Private Sub OnSpecificUpdateCompleted(ByVal state As Object)
             If (Not (Me.SpecificUpdateCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.IndexZ39.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.IndexZ39.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                Dim e As System.ServiceModel.ClientBase(Of ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ServiceSoap).InvokeAsyncCompletedEventArgs)
                 RaiseEvent SpecificUpdateCompleted(Me, New SpecificUpdateCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
             End If
         End Sub

@@ -3,8 +3,8 @@ Namespace IndexApp
     <System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")>  _
     Public Class ServiceSoapClient
-        Inherits System.ServiceModel.ClientBase(Of ElveRix.IndexApp.ServiceSoap)
-        Implements ElveRix.IndexApp.ServiceSoap
+        Inherits System.ServiceModel.ClientBase(Of ServiceSoap)
+        Implements ServiceSoap
         
         ''' <summary>
         ''' Each operation keeps three delegates for the event-based pattern (begin, end and
@@ -75,7 +75,7 @@ Namespace IndexApp
         
         Public Event IndexProcessCompleted As System.EventHandler(Of System.ComponentModel.AsyncCompletedEventArgs)
         
-        Public Function getProcessStatus() As Boolean Implements ElveRix.IndexApp.ServiceSoap.getProcessStatus
+        Public Function getProcessStatus() As Boolean Implements ServiceSoap.getProcessStatus
             ' Blocks the calling thread until the service replies. Called from a form's UI thread,
             ' it freezes the form for that time. Communication failures and timeouts surface here
             ' as exceptions.
@@ -87,12 +87,12 @@ Namespace IndexApp
         ''' client. End yields the value or rethrows the failure.
         ''' </summary>
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BegingetProcessStatus(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.IndexApp.ServiceSoap.BegingetProcessStatus
+        Public Function BegingetProcessStatus(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ServiceSoap.BegingetProcessStatus
             Return MyBase.Channel.BegingetProcessStatus(callback, asyncState)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function EndgetProcessStatus(ByVal result As System.IAsyncResult) As Boolean Implements ElveRix.IndexApp.ServiceSoap.EndgetProcessStatus
+        Public Function EndgetProcessStatus(ByVal result As System.IAsyncResult) As Boolean Implements ServiceSoap.EndgetProcessStatus
             Return MyBase.Channel.EndgetProcessStatus(result)
         End Function
         
@@ -114,7 +114,7 @@ Namespace IndexApp
             ' With no handler attached, the result and any error are dropped without notice.
             If (Not (Me.getProcessStatusCompletedEvent) Is Nothing) Then
                 ' InvokeAsync hands its own completion args to this callback as the state object.
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.IndexApp.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.IndexApp.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                Dim e As System.ServiceModel.ClientBase(Of ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ServiceSoap).InvokeAsyncCompletedEventArgs)
                 ' When the call failed, Results may be Nothing. Result checks the error first, so
                 ' the array is not indexed in that case.
                 RaiseEvent getProcessStatusCompleted(Me, New getProcessStatusCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
@@ -145,17 +145,17 @@ Namespace IndexApp
             MyBase.InvokeAsync(Me.onBegingetProcessStatusDelegate, Nothing, Me.onEndgetProcessStatusDelegate, Me.ongetProcessStatusCompletedDelegate, userState)
         End Sub
         
-        Public Sub startProcess() Implements ElveRix.IndexApp.ServiceSoap.startProcess
+        Public Sub startProcess() Implements ServiceSoap.startProcess
             MyBase.Channel.startProcess
         End Sub
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BeginstartProcess(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.IndexApp.ServiceSoap.BeginstartProcess
+        Public Function BeginstartProcess(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ServiceSoap.BeginstartProcess
             Return MyBase.Channel.BeginstartProcess(callback, asyncState)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Sub EndstartProcess(ByVal result As System.IAsyncResult) Implements ElveRix.IndexApp.ServiceSoap.EndstartProcess
+        Public Sub EndstartProcess(ByVal result As System.IAsyncResult) Implements ServiceSoap.EndstartProcess
             MyBase.Channel.EndstartProcess(result)
         End Sub
         
@@ -173,7 +173,7 @@ Namespace IndexApp
         Private Sub OnstartProcessCompleted(ByVal state As Object)
             ' Same rule as the status call: without a subscriber, a failed start goes unreported.
             If (Not (Me.startProcessCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.IndexApp.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.IndexApp.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                Dim e As System.ServiceModel.ClientBase(Of ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ServiceSoap).InvokeAsyncCompletedEventArgs)
                 RaiseEvent startProcessCompleted(Me, New System.ComponentModel.AsyncCompletedEventArgs(e.Error, e.Cancelled, e.UserState))
             End If
         End Sub
@@ -198,17 +198,17 @@ Namespace IndexApp
         ''' <summary>
         ''' Blocks like the other direct calls; stopProcessAsync keeps a UI thread responsive.
         ''' </summary>
-        Public Sub stopProcess() Implements ElveRix.IndexApp.ServiceSoap.stopProcess
+        Public Sub stopProcess() Implements ServiceSoap.stopProcess
             MyBase.Channel.stopProcess
         End Sub
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BeginstopProcess(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.IndexApp.ServiceSoap.BeginstopProcess
+        Public Function BeginstopProcess(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ServiceSoap.BeginstopProcess
             Return MyBase.Channel.BeginstopProcess(callback, asyncState)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Sub EndstopProcess(ByVal result As System.IAsyncResult) Implements ElveRix.IndexApp.ServiceSoap.EndstopProcess
+        Public Sub EndstopProcess(ByVal result As System.IAsyncResult) Implements ServiceSoap.EndstopProcess
             MyBase.Channel.EndstopProcess(result)
         End Sub
         
@@ -223,7 +223,7 @@ Namespace IndexApp
         
         Private Sub OnstopProcessCompleted(ByVal state As Object)
             If (Not (Me.stopProcessCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.IndexApp.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.IndexApp.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                Dim e As System.ServiceModel.ClientBase(Of ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ServiceSoap).InvokeAsyncCompletedEventArgs)
                 RaiseEvent stopProcessCompleted(Me, New System.ComponentModel.AsyncCompletedEventArgs(e.Error, e.Cancelled, e.UserState))
             End If
         End Sub
@@ -249,17 +249,17 @@ Namespace IndexApp
         ''' Blocks until the service replies to the index request; IndexProcessAsync avoids holding
         ''' the calling thread.
         ''' </summary>
-        Public Sub IndexProcess() Implements ElveRix.IndexApp.ServiceSoap.IndexProcess
+        Public Sub IndexProcess() Implements ServiceSoap.IndexProcess
             MyBase.Channel.IndexProcess
         End Sub
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Function BeginIndexProcess(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.IndexApp.ServiceSoap.BeginIndexProcess
+        Public Function BeginIndexProcess(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ServiceSoap.BeginIndexProcess
             Return MyBase.Channel.BeginIndexProcess(callback, asyncState)
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Public Sub EndIndexProcess(ByVal result As System.IAsyncResult) Implements ElveRix.IndexApp.ServiceSoap.EndIndexProcess
+        Public Sub EndIndexProcess(ByVal result As System.IAsyncResult) Implements ServiceSoap.EndIndexProcess
             MyBase.Channel.EndIndexProcess(result)
         End Sub
         
@@ -274,7 +274,7 @@ Namespace IndexApp
         
         Private Sub OnIndexProcessCompleted(ByVal state As Object)
             If (Not (Me.IndexProcessCompletedEvent) Is Nothing) Then
-                Dim e As System.ServiceModel.ClientBase(Of ElveRix.IndexApp.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.IndexApp.ServiceSoap).InvokeAsyncCompletedEventArgs)
+                Dim e As System.ServiceModel.ClientBase(Of ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ServiceSoap).InvokeAsyncCompletedEventArgs)
                 RaiseEvent IndexProcessCompleted(Me, New System.ComponentModel.AsyncCompletedEventArgs(e.Error, e.Cancelled, e.UserState))
             End If
         End Sub

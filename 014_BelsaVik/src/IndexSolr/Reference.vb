@@ -11,34 +11,34 @@ Namespace IndexSolr
 <System.Diagnostics.DebuggerStepThroughAttribute(),  _
  System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0")>  _
 Public Class ServiceSoapClient
-    Inherits System.ServiceModel.ClientBase(Of ElveRix.IndexSolr.ServiceSoap)
-    Implements ElveRix.IndexSolr.ServiceSoap
+    Inherits System.ServiceModel.ClientBase(Of ServiceSoap)
+    Implements ServiceSoap
     
     ''' <summary>
     ''' The three delegates per operation are created on first use of the matching Async method and
     ''' reused after that.
     ''' </summary>
-    Private onBegingetProcessStatusDelegate As System.ServiceModel.ClientBase(Of ElveRix.IndexSolr.ServiceSoap).BeginOperationDelegate
+    Private onBegingetProcessStatusDelegate As System.ServiceModel.ClientBase(Of ServiceSoap).BeginOperationDelegate
     
-    Private onEndgetProcessStatusDelegate As System.ServiceModel.ClientBase(Of ElveRix.IndexSolr.ServiceSoap).EndOperationDelegate
+    Private onEndgetProcessStatusDelegate As System.ServiceModel.ClientBase(Of ServiceSoap).EndOperationDelegate
     
     Private ongetProcessStatusCompletedDelegate As System.Threading.SendOrPostCallback
     
-    Private onBeginstartProcessDelegate As System.ServiceModel.ClientBase(Of ElveRix.IndexSolr.ServiceSoap).BeginOperationDelegate
+    Private onBeginstartProcessDelegate As System.ServiceModel.ClientBase(Of ServiceSoap).BeginOperationDelegate
     
-    Private onEndstartProcessDelegate As System.ServiceModel.ClientBase(Of ElveRix.IndexSolr.ServiceSoap).EndOperationDelegate
+    Private onEndstartProcessDelegate As System.ServiceModel.ClientBase(Of ServiceSoap).EndOperationDelegate
     
     Private onstartProcessCompletedDelegate As System.Threading.SendOrPostCallback
     
-    Private onBeginstopProcessDelegate As System.ServiceModel.ClientBase(Of ElveRix.IndexSolr.ServiceSoap).BeginOperationDelegate
+    Private onBeginstopProcessDelegate As System.ServiceModel.ClientBase(Of ServiceSoap).BeginOperationDelegate
     
-    Private onEndstopProcessDelegate As System.ServiceModel.ClientBase(Of ElveRix.IndexSolr.ServiceSoap).EndOperationDelegate
+    Private onEndstopProcessDelegate As System.ServiceModel.ClientBase(Of ServiceSoap).EndOperationDelegate
     
     Private onstopProcessCompletedDelegate As System.Threading.SendOrPostCallback
     
-    Private onBeginIndexProcessDelegate As System.ServiceModel.ClientBase(Of ElveRix.IndexSolr.ServiceSoap).BeginOperationDelegate
+    Private onBeginIndexProcessDelegate As System.ServiceModel.ClientBase(Of ServiceSoap).BeginOperationDelegate
     
-    Private onEndIndexProcessDelegate As System.ServiceModel.ClientBase(Of ElveRix.IndexSolr.ServiceSoap).EndOperationDelegate
+    Private onEndIndexProcessDelegate As System.ServiceModel.ClientBase(Of ServiceSoap).EndOperationDelegate
     
     Private onIndexProcessCompletedDelegate As System.Threading.SendOrPostCallback
     
@@ -88,7 +88,7 @@ Public Class ServiceSoapClient
     ''' Blocks the calling thread until the service replies. On a Windows Forms UI thread this
     ''' freezes the form, so use getProcessStatusAsync there.
     ''' </summary>
-    Public Function getProcessStatus() As Boolean Implements ElveRix.IndexSolr.ServiceSoap.getProcessStatus
+    Public Function getProcessStatus() As Boolean Implements ServiceSoap.getProcessStatus
         Return MyBase.Channel.getProcessStatus
     End Function
     
@@ -97,12 +97,12 @@ Public Class ServiceSoapClient
     ''' rethrows the service fault.
     ''' </summary>
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-    Public Function BegingetProcessStatus(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.IndexSolr.ServiceSoap.BegingetProcessStatus
+    Public Function BegingetProcessStatus(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ServiceSoap.BegingetProcessStatus
         Return MyBase.Channel.BegingetProcessStatus(callback, asyncState)
     End Function
     
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-    Public Function EndgetProcessStatus(ByVal result As System.IAsyncResult) As Boolean Implements ElveRix.IndexSolr.ServiceSoap.EndgetProcessStatus
+    Public Function EndgetProcessStatus(ByVal result As System.IAsyncResult) As Boolean Implements ServiceSoap.EndgetProcessStatus
         Return MyBase.Channel.EndgetProcessStatus(result)
     End Function
     
@@ -129,7 +129,7 @@ Public Class ServiceSoapClient
     ''' </summary>
     Private Sub OngetProcessStatusCompleted(ByVal state As Object)
         If (Not (Me.getProcessStatusCompletedEvent) Is Nothing) Then
-            Dim e As System.ServiceModel.ClientBase(Of ElveRix.IndexSolr.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.IndexSolr.ServiceSoap).InvokeAsyncCompletedEventArgs)
+            Dim e As System.ServiceModel.ClientBase(Of ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ServiceSoap).InvokeAsyncCompletedEventArgs)
             RaiseEvent getProcessStatusCompleted(Me, New getProcessStatusCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
         End If
     End Sub
@@ -156,17 +156,17 @@ Public Class ServiceSoapClient
         MyBase.InvokeAsync(Me.onBegingetProcessStatusDelegate, Nothing, Me.onEndgetProcessStatusDelegate, Me.ongetProcessStatusCompletedDelegate, userState)
     End Sub
     
-    Public Sub startProcess() Implements ElveRix.IndexSolr.ServiceSoap.startProcess
+    Public Sub startProcess() Implements ServiceSoap.startProcess
         MyBase.Channel.startProcess
     End Sub
     
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-    Public Function BeginstartProcess(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.IndexSolr.ServiceSoap.BeginstartProcess
+    Public Function BeginstartProcess(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ServiceSoap.BeginstartProcess
         Return MyBase.Channel.BeginstartProcess(callback, asyncState)
     End Function
     
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-    Public Sub EndstartProcess(ByVal result As System.IAsyncResult) Implements ElveRix.IndexSolr.ServiceSoap.EndstartProcess
+    Public Sub EndstartProcess(ByVal result As System.IAsyncResult) Implements ServiceSoap.EndstartProcess
         MyBase.Channel.EndstartProcess(result)
     End Sub
     
@@ -189,7 +189,7 @@ Public Class ServiceSoapClient
     ''' </summary>
     Private Sub OnstartProcessCompleted(ByVal state As Object)
         If (Not (Me.startProcessCompletedEvent) Is Nothing) Then
-            Dim e As System.ServiceModel.ClientBase(Of ElveRix.IndexSolr.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.IndexSolr.ServiceSoap).InvokeAsyncCompletedEventArgs)
+            Dim e As System.ServiceModel.ClientBase(Of ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ServiceSoap).InvokeAsyncCompletedEventArgs)
             RaiseEvent startProcessCompleted(Me, New System.ComponentModel.AsyncCompletedEventArgs(e.Error, e.Cancelled, e.UserState))
         End If
     End Sub
@@ -214,17 +214,17 @@ Public Class ServiceSoapClient
         MyBase.InvokeAsync(Me.onBeginstartProcessDelegate, Nothing, Me.onEndstartProcessDelegate, Me.onstartProcessCompletedDelegate, userState)
     End Sub
     
-    Public Sub stopProcess() Implements ElveRix.IndexSolr.ServiceSoap.stopProcess
+    Public Sub stopProcess() Implements ServiceSoap.stopProcess
         MyBase.Channel.stopProcess
     End Sub
     
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-    Public Function BeginstopProcess(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.IndexSolr.ServiceSoap.BeginstopProcess
+    Public Function BeginstopProcess(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ServiceSoap.BeginstopProcess
         Return MyBase.Channel.BeginstopProcess(callback, asyncState)
     End Function
     
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-    Public Sub EndstopProcess(ByVal result As System.IAsyncResult) Implements ElveRix.IndexSolr.ServiceSoap.EndstopProcess
+    Public Sub EndstopProcess(ByVal result As System.IAsyncResult) Implements ServiceSoap.EndstopProcess
         MyBase.Channel.EndstopProcess(result)
     End Sub
     
@@ -239,7 +239,7 @@ Public Class ServiceSoapClient
     
     Private Sub OnstopProcessCompleted(ByVal state As Object)
         If (Not (Me.stopProcessCompletedEvent) Is Nothing) Then
-            Dim e As System.ServiceModel.ClientBase(Of ElveRix.IndexSolr.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.IndexSolr.ServiceSoap).InvokeAsyncCompletedEventArgs)
+            Dim e As System.ServiceModel.ClientBase(Of ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ServiceSoap).InvokeAsyncCompletedEventArgs)
             RaiseEvent stopProcessCompleted(Me, New System.ComponentModel.AsyncCompletedEventArgs(e.Error, e.Cancelled, e.UserState))
         End If
     End Sub
@@ -264,17 +264,17 @@ Public Class ServiceSoapClient
         MyBase.InvokeAsync(Me.onBeginstopProcessDelegate, Nothing, Me.onEndstopProcessDelegate, Me.onstopProcessCompletedDelegate, userState)
     End Sub
     
-    Public Sub IndexProcess() Implements ElveRix.IndexSolr.ServiceSoap.IndexProcess
+    Public Sub IndexProcess() Implements ServiceSoap.IndexProcess
         MyBase.Channel.IndexProcess
     End Sub
     
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-    Public Function BeginIndexProcess(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ElveRix.IndexSolr.ServiceSoap.BeginIndexProcess
+    Public Function BeginIndexProcess(ByVal callback As System.AsyncCallback, ByVal asyncState As Object) As System.IAsyncResult Implements ServiceSoap.BeginIndexProcess
         Return MyBase.Channel.BeginIndexProcess(callback, asyncState)
     End Function
     
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-    Public Sub EndIndexProcess(ByVal result As System.IAsyncResult) Implements ElveRix.IndexSolr.ServiceSoap.EndIndexProcess
+    Public Sub EndIndexProcess(ByVal result As System.IAsyncResult) Implements ServiceSoap.EndIndexProcess
         MyBase.Channel.EndIndexProcess(result)
     End Sub
     
@@ -289,7 +289,7 @@ Public Class ServiceSoapClient
     
     Private Sub OnIndexProcessCompleted(ByVal state As Object)
         If (Not (Me.IndexProcessCompletedEvent) Is Nothing) Then
-            Dim e As System.ServiceModel.ClientBase(Of ElveRix.IndexSolr.ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ElveRix.IndexSolr.ServiceSoap).InvokeAsyncCompletedEventArgs)
+            Dim e As System.ServiceModel.ClientBase(Of ServiceSoap).InvokeAsyncCompletedEventArgs = CType(state,System.ServiceModel.ClientBase(Of ServiceSoap).InvokeAsyncCompletedEventArgs)
             RaiseEvent IndexProcessCompleted(Me, New System.ComponentModel.AsyncCompletedEventArgs(e.Error, e.Cancelled, e.UserState))
         End If
     End Sub
