@@ -12,8 +12,8 @@ Namespace authservice
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
      System.Diagnostics.DebuggerStepThroughAttribute()>  _
     Public Class WebServiceSoapClient
-        Inherits System.ServiceModel.ClientBase(Of ElveRix.authservice.WebServiceSoap)
-        Implements ElveRix.authservice.WebServiceSoap
+        Inherits System.ServiceModel.ClientBase(Of authservice.WebServiceSoap)
+        Implements authservice.WebServiceSoap
         
         ''' <summary>
         ''' Reads the single endpoint in the configuration file for this contract. It throws if
@@ -45,19 +45,19 @@ Namespace authservice
             MyBase.New(binding, remoteAddress)
         End Sub
         
-        Public Function HelloWorld() As String Implements ElveRix.authservice.WebServiceSoap.HelloWorld
+        Public Function HelloWorld() As String Implements authservice.WebServiceSoap.HelloWorld
             Return MyBase.Channel.HelloWorld
         End Function
         
-        Public Function SearchAuth(ByVal keyword As String, ByVal auth_tag As String, ByVal auth_type As String, ByVal search_flag As String, ByVal subfieldcode As String) As System.Data.DataTable Implements ElveRix.authservice.WebServiceSoap.SearchAuth
+        Public Function SearchAuth(ByVal keyword As String, ByVal auth_tag As String, ByVal auth_type As String, ByVal search_flag As String, ByVal subfieldcode As String) As System.Data.DataTable Implements authservice.WebServiceSoap.SearchAuth
             Return MyBase.Channel.SearchAuth(keyword, auth_tag, auth_type, search_flag, subfieldcode)
         End Function
         
-        Public Function SearchAuthExactly(ByVal keyword As String, ByVal auth_tag As String, ByVal auth_type As String, ByVal search_flag As String, ByVal subfieldcode As String) As System.Data.DataTable Implements ElveRix.authservice.WebServiceSoap.SearchAuthExactly
+        Public Function SearchAuthExactly(ByVal keyword As String, ByVal auth_tag As String, ByVal auth_type As String, ByVal search_flag As String, ByVal subfieldcode As String) As System.Data.DataTable Implements authservice.WebServiceSoap.SearchAuthExactly
             Return MyBase.Channel.SearchAuthExactly(keyword, auth_tag, auth_type, search_flag, subfieldcode)
         End Function
         
-        Public Function ShowLCSH(ByVal auth_id As String) As System.Data.DataTable Implements ElveRix.authservice.WebServiceSoap.ShowLCSH
+        Public Function ShowLCSH(ByVal auth_id As String) As System.Data.DataTable Implements authservice.WebServiceSoap.ShowLCSH
             Return MyBase.Channel.ShowLCSH(auth_id)
         End Function
         
@@ -65,15 +65,15 @@ Namespace authservice
         ''' The leading underscore is required because a Visual Basic identifier cannot begin with a
         ''' digit.
         ''' </summary>
-        Public Function Generate_Authority(ByVal auth_type As String, ByVal auth_tag As String, ByVal indc1 As String, ByVal indc2 As String, ByVal auth_content As String, ByVal see_status As String, ByVal leader As String, ByVal _008 As String, ByVal gen_accessory As Boolean) As String Implements ElveRix.authservice.WebServiceSoap.Generate_Authority
+        Public Function Generate_Authority(ByVal auth_type As String, ByVal auth_tag As String, ByVal indc1 As String, ByVal indc2 As String, ByVal auth_content As String, ByVal see_status As String, ByVal leader As String, ByVal _008 As String, ByVal gen_accessory As Boolean) As String Implements authservice.WebServiceSoap.Generate_Authority
             Return MyBase.Channel.Generate_Authority(auth_type, auth_tag, indc1, indc2, auth_content, see_status, leader, _008, gen_accessory)
         End Function
         
-        Public Function SearchByID(ByVal auth_id As String) As System.Data.DataTable Implements ElveRix.authservice.WebServiceSoap.SearchByID
+        Public Function SearchByID(ByVal auth_id As String) As System.Data.DataTable Implements authservice.WebServiceSoap.SearchByID
             Return MyBase.Channel.SearchByID(auth_id)
         End Function
         
-        Public Function ReSyntatic(ByVal view_catalog As String) As String Implements ElveRix.authservice.WebServiceSoap.ReSyntatic
+        Public Function ReSyntatic(ByVal view_catalog As String) As String Implements authservice.WebServiceSoap.ReSyntatic
             Return MyBase.Channel.ReSyntatic(view_catalog)
         End Function
     End Class
