@@ -95,6 +95,9 @@ Public Class _inheritForm
         End If
         ShowPin = _showPin
         lblVersion.Text = GetVersion()
+        ' Applies the current language and font, which ends in Refresh: the forms that override
+        ' Refresh load their data there.
+        FormLanguageSwitchSingleton.Instance.ChangeLanguage(Me, Threading.Thread.CurrentThread.CurrentUICulture)
         MyBase.OnLoad(e)
     End Sub
 
