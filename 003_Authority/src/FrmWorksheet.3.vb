@@ -8,7 +8,7 @@ Partial Public Class FrmWorksheet
     Inherits BelsaVik._inheritForm
     Implements BelsaVik.ItfAuthority
 
-    Public Overrides Sub Refresh() Implements ItfAuthority.Refresh
+    Public Overrides Sub Refresh()
         ' Word_Lang must be set before LoadAuthType, which fills the type combo with Thai or
         ' English names based on it.
         Word_Lang = getMessage("th")

@@ -45,7 +45,7 @@ Partial Public Class FrmWorksheet
         End Try
     End Sub
 
-    Public Function GetAuthInfo(auth_id As String) As DataTable Implements BelsaVik.ItfAuthority.GetAuthInfo
+    Public Function GetAuthInfo(auth_id As String) As DataTable
         Dim CurRel, ToShowRel As String
         Dim strSQL As String
         CurRel = ""

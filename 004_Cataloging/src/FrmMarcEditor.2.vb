@@ -126,7 +126,7 @@ Partial Public Class FrmMarcEditor
     ''' This overload gets no id, so the checks use the id the form already holds. CopyNew is not
     ''' excluded here.
     ''' </summary>
-    Public Function getForm(ByVal marc As Byte(), ByVal m As OpenBibMode) As Form
+    Public Function getForm(ByVal marc As Byte(), ByVal m As OpenBibMode) As Form Implements ItfMarcEditor.getForm
         _mode = m
         If Me.BibID <> "" AndAlso m <> OpenBibMode.AddNew Then
             If Parameters.getParamBool("EnableUC") Then If Not bgwUnion.IsBusy Then bgwUnion.RunWorkerAsync(Me.BibID)

@@ -29,7 +29,7 @@ Partial Public Class FrmNewOffline
         btnMoveDown.Enabled = Not LocalSettings.Default.WorksheetSort
 
         ' Add menutab and submenu items.
-        Dim MatItems = From mt As MatType In [Enum].GetValues(GetType(MatType))
+        Dim MatItems = From mt As MatType In [Enum].GetValues(GetType(MatType)).Cast(Of MatType).Distinct
                        Where mt > 0
                        Select New ToolStripMenuItem(mt.ToString) With {.Tag = mt}
 

@@ -26,7 +26,7 @@ Partial Public Class FrmCirHold
         End Get
     End Property
 
-    Public Sub unloadMe() Implements BelsaVik.ItfCirculation.unloadMe
+    Public Sub unloadMe()
         Me.Close()
     End Sub
 

@@ -443,7 +443,7 @@ Partial Public Class FrmCirHold
         ClearData()
     End Sub
 
-    Public Sub ClearForm() Implements ItfCirculation.ClearForm
+    Public Sub ClearForm()
         objItem = New CirItem
         POHold = Nothing
         objPatron = Nothing

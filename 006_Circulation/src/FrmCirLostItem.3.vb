@@ -40,7 +40,7 @@ Partial Public Class FrmCirLostItem
 
     End Sub
 
-    Public Sub unloadMe() Implements ItfCirculation.unloadMe
+    Public Sub unloadMe()
         Me.Close()
     End Sub
 

@@ -18,7 +18,7 @@ Partial Public Class FrmCirPatronPay
             displaypatronid_ = value
         End Set
     End Property
-    Public Sub unloadMe() Implements ItfCirculation.unloadMe
+    Public Sub unloadMe()
         Me.Close()
     End Sub
 

@@ -22,7 +22,7 @@ Public Class FrmCirRequestedWaitingtransit : Inherits BelsaVik._inheritForm : Im
         InitializeComponent()
     End Sub
 
-    Public Sub unloadMe() Implements BelsaVik.ItfCirWarning.unloadMe
+    Public Sub unloadMe()
         Me.Close()
     End Sub
 

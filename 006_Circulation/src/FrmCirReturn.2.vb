@@ -34,7 +34,7 @@ Partial Public Class FrmCirReturn
     Dim pageNo As Integer
     Private profile As UscViewPatron
 
-    Public Sub ShowUscViewPatron(ByVal patronid As String) Implements ItfCirculation.ShowUscViewPatron
+    Public Sub ShowUscViewPatron(ByVal patronid As String)
         Dim sql As String = ""
 
         Try
@@ -127,7 +127,7 @@ Partial Public Class FrmCirReturn
         End Try
     End Sub
 
-    Public Sub clear() Implements ItfCirculation.clear
+    Public Sub clear()
         profile = Nothing
 
     End Sub

@@ -293,7 +293,7 @@ Partial Public Class FrmCirReturn
 #End Region
 
 #Region " Display Methods "
-    Public Sub DisplayCirInfo() Implements BelsaVik.ItfCirculation.DisplayCirInfo
+    Public Sub DisplayCirInfo()
         Me.Cursor = Cursors.WaitCursor
         ' Nothing to show until a scan has loaded a borrower.
         If IsNothing(objPatron) Then
@@ -354,7 +354,7 @@ Partial Public Class FrmCirReturn
     ''' <summary>
     ''' แสดงบล็อกทั้งหมด
     ''' </summary>
-    Public Sub checkblock() Implements BelsaVik.ItfCirculation.checkblock
+    Public Sub checkblock()
         Dim dthard As DataTable
         Dim dtsoft As DataTable
         dgvHardBlock.Rows.Clear()

@@ -19,7 +19,7 @@ Public Class FrmCirWaitingReceive
 #Region "ItfCirWarning"
 
 
-    Public Sub unloadMe() Implements ItfCirWarning.unloadMe
+    Public Sub unloadMe()
         Me.Close()
     End Sub
     ''' <summary>

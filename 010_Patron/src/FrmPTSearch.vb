@@ -136,7 +136,7 @@ Public Class FrmPTSearch
             Return MemberID
         End Get
     End Property
-    Public ReadOnly Property sOfficerID() As String
+    Public ReadOnly Property sOfficerID() As String Implements BelsaVik.ItfPatronSearch.sOfficerID
         Get
             Return OfficerID
         End Get

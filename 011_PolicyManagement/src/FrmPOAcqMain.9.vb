@@ -137,7 +137,7 @@ Partial Public Class FrmPOAcqMain
         End If
     End Sub
 
-    Public Sub loadSourceDORLAVEX() Implements ItfAcqDocumentTemplate.loadSourceDORLAVEX
+    Public Sub loadSourceDORLAVEX()
         Dim tb As New DataTable
         Dim objDbExecute As New Database.DbExecute
 

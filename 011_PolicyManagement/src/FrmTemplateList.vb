@@ -47,7 +47,7 @@ Public Class FrmTemplateList
                 ' The query is lazy, so each loop over fmts below builds a fresh set of menu
                 ' items. A ToolStripItem can sit in only one strip, so materialising this once
                 ' (for example with ToList) would move the items out of tssNew into cmsSubDetail.
-                Dim fmts = [Enum].GetValues(GetType(MatType)).Cast(Of MatType).Where(Function(itm) itm <> MatType.Undefine) _
+                Dim fmts = [Enum].GetValues(GetType(MatType)).Cast(Of MatType).Distinct.Where(Function(itm) itm <> MatType.Undefine) _
                     .Select(Function(itm)
                                 Dim menu As New ToolStripMenuItem
                                 menu.Tag = itm

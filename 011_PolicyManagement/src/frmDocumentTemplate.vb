@@ -98,7 +98,7 @@ Public Class FrmDocumentTemplate
             Next
         End Try
     End Sub
-    Public Sub Load_Setting() Implements BelsaVik.ItfAcqDocumentTemplate.Load_Setting
+    Public Sub Load_Setting()
 
         ' Needs at least one item in the list; the designer adds it from resources.
         cmbPaperType.SelectedIndex = 0

@@ -6,6 +6,10 @@ Public Enum VendorType
     bookshop
     doner
     edb
+    petugas
+    penerbit
+    sponsor
+    agency
 End Enum
 Public Enum MatType
     Unknown
@@ -16,11 +20,42 @@ Public Enum MatType
     <Description("Visual Materials")> Visual
     <Description("Computer Files")> ComputerFile
     <Description("Mixed Materials")> Mixed
+    ' The names the parts give the same material types (the list screens read the Description)
+    Undefine = Unknown
+    None = Unknown
+    Other = Unknown
+    <Description("Books")> Books = Book
+    <Description("Books")> Print = Book
+    <Description("Books")> ManuScript = Book
+    <Description("Books")> Manuscripts = Book
+    <Description("Books")> MANUS = Book
+    <Description("Continuing Resources")> ContinuingResources = Serial
+    <Description("Continuing Resources")> [Continue] = Serial
+    <Description("Continuing Resources")> Periodical = Serial
+    <Description("Continuing Resources")> Magazine = Serial
+    <Description("Continuing Resources")> MonographsSerial = Serial
+    <Description("Music")> SCORE = Music
+    <Description("Music")> Record = Music
+    <Description("Maps")> Maps = Map
+    <Description("Maps")> MapsAndGlobes = Map
+    <Description("Visual Materials")> AV = Visual
+    <Description("Visual Materials")> VidClip = Visual
+    <Description("Visual Materials")> GraphicMaterial = Visual
+    <Description("Computer Files")> ComputerFiles = ComputerFile
+    <Description("Computer Files")> Computer = ComputerFile
+    <Description("Computer Files")> COMPFILE = ComputerFile
+    <Description("Computer Files")> Electronics = ComputerFile
+    <Description("Computer Files")> electronicresource = ComputerFile
+    <Description("Mixed Materials")> [object] = Mixed
+    <Description("Mixed Materials")> Machineresources = Mixed
 End Enum
 Public Enum CallNoType
     DC = 1
     LC = 2
     Local = 3
+    Letter = 4
+    Number = 5
+    LetterNumber = 6
 End Enum
 Public Enum SearchFrom
     alltext = 0
@@ -60,6 +95,245 @@ Public Enum SearchFrom
     jsubject_alpha = 112
     jtitle_import = 113
     jmarcid_import = 114
+    ' The names the search screens of the parts use
+    a_alpha = 172
+    a_browse_alpha = 173
+    a_import = 174
+    a_import_alpha = 175
+    a_import_browse_alpha = 176
+    Accnoitm = 177
+    AccnoitmSearch = 178
+    advance = 179
+    AgencyArabic = 180
+    AgencyEnglish = 181
+    AgencyThai = 182
+    all = 183
+    AllField = 184
+    alpha = 185
+    ANAME = 186
+    AnyProper = 187
+    AnyWord = 188
+    Article = 189
+    ArticleInUse = 190
+    ArticleKeyword = 191
+    author_import = 192
+    AUTHOR_KEY = 193
+    AuthorityAuthor = 194
+    AuthorityEmployee = 195
+    AuthoritySubject = 196
+    AuthorityTitle = 197
+    b_alpha = 198
+    B_Author = 199
+    B_AuthorSearch = 200
+    b_import = 201
+    b_import_alpha = 202
+    B_Scall = 203
+    B_Subject = 204
+    B_SubjectSearch = 205
+    B_Subjrct = 206
+    B_Title = 207
+    B_TitleSearch = 208
+    barcode_alpha = 209
+    BarcodeSearch = 210
+    BIB_ID = 211
+    BIB_ID_EXT = 212
+    bibid_alpha = 213
+    bibid_keyword = 214
+    Bibid_Related = 215
+    BibIDSearch = 216
+    bibliography = 217
+    Bookcode_All = 218
+    Bookcode_Key = 219
+    browse = 220
+    Call_number = 221
+    CALLNO = 222
+    callno_alpha = 223
+    callno_Dewey = 224
+    callno_Dewey_kw = 225
+    callno_LC = 226
+    callno_LC_kw = 227
+    callnumber_alpha = 228
+    callnumber_import = 229
+    CallNumberSearch = 230
+    Circulation = 231
+    client_control_number = 232
+    conference_browse = 233
+    ContributorSearch = 234
+    contrpref_alpha = 235
+    contrpref_browse = 236
+    contrpref_import = 237
+    creator = 238
+    creatorKeyword = 239
+    Crossref = 240
+    DDC = 241
+    downloadmattype_browse = 242
+    downloadname_browse = 243
+    ejindex = 244
+    ejindex_alpha = 245
+    ejindex_kw = 246
+    Field = 247
+    FirstSubject = 248
+    FirstTitle = 249
+    FromMenu = 250
+    Fulltext = 251
+    HoldingCallNoSearch = 252
+    HoldingLocationSearch = 253
+    HoldingStatSearch = 254
+    HoldingVolChrnSearch = 255
+    HoldingYearSearch = 256
+    ICOS = 257
+    ill_keyword = 258
+    ISBN = 259
+    Isbn_All = 260
+    isbn_alpha = 261
+    Isbn_Key = 262
+    ISBNSearch = 263
+    ISSN = 264
+    ISSN2 = 265
+    Issn_All = 266
+    issn_browse = 267
+    Issn_Key = 268
+    issn_keyword = 269
+    ISSNS = 270
+    ISSNSearch = 271
+    Item = 272
+    ItemCallNoSearch = 273
+    itemid_alpha = 274
+    ItemIDSearch = 275
+    ItemLocationSearch = 276
+    ItemStatSearch = 277
+    ItemVolChrnSearch = 278
+    ItemYearSearch = 279
+    JMARC_ID = 280
+    JMARC_ID_ISSN = 281
+    JmarcId_CurrentUse = 282
+    JmarcidInUse = 283
+    JNAME = 284
+    Journal_index = 285
+    Journal_index_normalsearch = 286
+    KeyAll = 287
+    KeySubject = 288
+    KeyTitle = 289
+    KEYWORD = 290
+    LikeSubject = 291
+    LikeTitle = 292
+    Location = 293
+    LocationBibSearch = 294
+    LocationSearch = 295
+    MagCollection = 296
+    Menu = 297
+    MENU_AUTHORS = 298
+    MENU_JOURNALS = 299
+    MENU_SUBJECTS = 300
+    MENU_TITLES = 301
+    MIF_JMARCID = 302
+    n_advance = 303
+    n_journal_author = 304
+    n_journal_title = 305
+    NAME_AUTHORS = 306
+    NAME_AUTHORS_MENU = 307
+    NAME_JOURNALS = 308
+    NAME_JOURNALS_MENU = 309
+    NAME_SUBJECTS = 310
+    NAME_SUBJECTS_MENU = 311
+    NAME_TITLES = 312
+    NAME_TITLES_MENU = 313
+    NAMEA = 314
+    namedevent_browse = 315
+    new_journal = 316
+    newbook = 317
+    OwnerLibrarySearch = 318
+    OwnerProvinceSearch = 319
+    Phase = 320
+    REGNO = 321
+    regno_alpha = 322
+    s_alpha = 323
+    s_import_alpha = 324
+    searchAccession = 325
+    searchAccession_alpha = 326
+    searchAuthor = 327
+    searchAuthor_alpha = 328
+    searchAuthor_browse = 329
+    searchBarcode = 330
+    searchBarcode_alpha = 331
+    searchCallNo = 332
+    searchCallNo_alpha = 333
+    searchControlNo = 334
+    searchControlNo_alpha = 335
+    searchISBN = 336
+    searchItemID = 337
+    searchItemID_alpha = 338
+    searchName = 339
+    searchName_alpha = 340
+    searchName_browse = 341
+    SearchQBibID = 342
+    SearchQBibIDMatch = 343
+    SearchQHoldingID = 344
+    SearchQHoldingIDMatch = 345
+    SearchQIssn = 346
+    SearchQSubject = 347
+    SearchQSubjectMatch = 348
+    SearchQTitle = 349
+    searchRecID = 350
+    SearchStandardNumber = 351
+    searchSubject = 352
+    searchSubject_alpha = 353
+    searchSubject_browse = 354
+    searchTitle = 355
+    Serial_alpha = 356
+    Serial_eisbnin = 357
+    Serial_eissnin = 358
+    Serial_intelsubjectin = 359
+    series = 360
+    series_alpha = 361
+    series_browse = 362
+    series_import = 363
+    seriesTitle = 364
+    seriesTitle_alpha = 365
+    seriesTitle_kw = 366
+    simpleSearch = 367
+    simpleSearch_alpha = 368
+    simpleSearch_browse = 369
+    simpleSearch_kw = 370
+    SIS_JOURNALS = 371
+    SIS_TITLES = 372
+    SIS_TITLES_ID = 373
+    STAND_NO = 374
+    subject2 = 375
+    subject_all = 376
+    subject_browse_all = 377
+    subject_browse_corp = 378
+    subject_browse_topic = 379
+    subject_corp = 380
+    subject_import = 381
+    SUBJECT_KEY = 382
+    subject_sername = 383
+    subject_topic = 384
+    SUBJECTA = 385
+    SUBJECTH = 386
+    SubjectSearch = 387
+    sug_author = 388
+    sug_isbn = 389
+    sug_publisher = 390
+    sug_subject = 391
+    sug_title = 392
+    titile_import = 393
+    Title_Correct = 394
+    Title_Former = 395
+    title_import = 396
+    TITLE_KEY = 397
+    title_keyword = 398
+    title_kw = 399
+    Title_New = 400
+    Title_Other = 401
+    Title_Series = 402
+    TITLEA = 403
+    TitleKeyword = 404
+    TitleKeyword_Correct = 405
+    TitleKeyword_Wrong = 406
+    TITLES = 407
+    TitleSearch = 408
+    WithoutItem = 409
 End Enum
 Public Enum AdvSearchFrom
     title
@@ -79,11 +353,72 @@ Public Enum AdvSearchFrom
     jtitle
     jauthor
     jsubject
+    ' The names the advanced search screens of the parts use
+    Accno
+    Accnoitm
+    AgencyArabic
+    AgencyEnglish
+    AgencyThai
+    Any
+    BIB_ID
+    Bibs
+    BibType
+    Branch
+    BRANCH_ID
+    Callno
+    CallNumberN
+    ContainAttachment
+    eIsbn
+    eIssn
+    ID
+    IntelSubject
+    ISBN
+    Isn
+    Issn
+    ISSNISBN
+    ISSNS
+    Jnl_Issn
+    Jnl_Language
+    Jnl_Title
+    JournalName
+    Keyword
+    LANGCODE
+    Loc_Id
+    LocationID
+    Locations
+    Mattype
+    MattypeID
+    NAME_AUTHORS
+    NAME_JOURNALS
+    NAME_SUBJECTS
+    NAME_TITLES
+    PubName
+    Pubyear
+    Serial_ArticleTitle
+    Serial_Creator
+    Serial_Subject
+    Series
+    SubjectFrom
 End Enum
 Public Enum SelectMode
     NoSelect = 0
     SelectBib = 1
     SelectItem = 2
+    ' The names the search screens of the parts use for the same modes
+    None = NoSelect
+    [Default] = NoSelect
+    Display = NoSelect
+    VIEW = NoSelect
+    Normal = NoSelect
+    BibSelect = SelectBib
+    bib = SelectBib
+    ItemSelect = SelectItem
+    item = SelectItem
+    [Single] = 3
+    singleMode = [Single]
+    Incremental = 4
+    NewTransection = 5
+    Empty = 6
 End Enum
 Public Enum SerialMode
     NEWRECORD = 1
@@ -94,11 +429,48 @@ Public Enum SerialMode
     NEWPAT = 6
     RENEW = 7
     NEXTISSUE = 8
+    ' The names the serial screens of the parts use for the same modes
+    Add = NEWRECORD
+    Create = NEWRECORD
+    CreateNew = NEWRECORD
+    NewMode = NEWRECORD
+    NewHold = NEWRECORD
+    EditMode = EDIT
+    Editing = EDIT
+    HoldingEdit = EDIT
+    Update = EDIT
+    ViewMode = VIEW
+    ViewDetail = VIEW
+    Checkin = 9
+    CheckinBinded = 10
+    CheckinSrl = 11
+    CheckoutColllist = 12
+    BindingStatus = 13
+    ChkGenerate = 14
+    Control = 15
+    EntryBibHoldClaim = 16
+    Holding = 17
+    HoldingRecon = 18
+    Search = 19
 End Enum
 Public Enum OpenMode
     [New] = 1
     Edit = 2
     View = 3
+    ' The names the parts use for the same modes
+    Add = [New]
+    AddNew = [New]
+    Insert = [New]
+    NewMode = [New]
+    EditMode = Edit
+    Update = Edit
+    Modified = Edit
+    EditAcq = Edit
+    ViewOnly = View
+    View_Only = View
+    [ReadOnly] = View
+    ReadOnlyState = View
+    Duplicate = 4
 End Enum
 Public Enum OpenBibMode
     NewBib = 1
@@ -108,8 +480,47 @@ Public Enum OpenBibMode
     CopyBib = 5
     PreCat = 6
     EditError = 9
+    ' The names the editors and their callers use for the same modes
+    AddNew = NewBib
+    New_Bib = NewBib
+    New_RecordMode = NewBib
+    NewRecord = NewBib
+    CREATE = NewBib
+    Add = NewBib
+    ImportBib = NewBib
+    RemoteMARC = NewBib
+    FromUnionCatalog = NewBib
+    Edit = EditBib
+    Update = EditBib
+    Update_Bib = EditBib
+    Edit_Mode = EditBib
+    EditRecord = EditBib
+    EditFromList = EditBib
+    edt_record = EditBib
+    EditBib_0_0_1 = EditBib
+    EditAcq = EditBib
+    HoldingMode = EditBib
+    Reference = ViewBib
+    View_Mode = ViewBib
+    ViewRecord = ViewBib
+    view = ViewBib
+    preview = ViewBib
+    Unknown = OpenFile
+    Open_Draft = OpenFile
+    CopyNew = CopyBib
+    Copy = CopyBib
+    New_Bib_Copy = CopyBib
+    DefaultAddNew = PreCat
+    Edit_RequestMode = PreCat
+    None = 0
+    New_RequestMode = 10
+    Replace_Bib = 11
+    ReadWrite = 12
+    Eadd = 13
+    cancel = 14
 End Enum
 Public Enum RDAType
+    <Description("Undefined")> Undefine = 0
     <Description("Textual Monographs")> RDA01 = 1
     <Description("Textual Monographs & illustrations")> RDA02
     <Description("Textual Monographs & illustrations & Map")> RDA03
@@ -127,12 +538,37 @@ Public Enum TemplateType
     Journal = 3
     Authority = 4
     RDA = 5
+    ' The names the parts use for the same template types
+    Bibliography = Bibliographic
+    Catalog = Bibliographic
+    CAT = Bibliographic
+    Hold = Holding
+    Holdings = Holding
+    Article = Journal
+    Auth = Authority
 End Enum
 Public Enum RecordSource
     Database
     UnoinCat
     ZClient
     Document
+    ' The names the MARC editor and its callers use
+    LocalOPAC = Database
+    CAT = Database
+    Catalog = Database
+    Cataloging = Database
+    Zbib = ZClient
+    FromNewTag = UnoinCat
+    None
+    BibID
+    Catalog_New
+    Catalog_Original
+    COLIS
+    DC
+    Internal
+    MarcEndUser
+    MarcEndUserString
+    MEMORY
 End Enum
 Public Enum RecordType
     Bibliographic
@@ -141,6 +577,11 @@ Public Enum RecordType
     Journal_Index
     Item
     Template
+    ' The names the parts use for the same record types
+    AuthorityRec = Authority
+    marc21 = Authority
+    Holdings = Holding
+    Journal = Journal_Index
 End Enum
 Public Module ModuleID
     Public Const WU = "00"
@@ -156,3 +597,8 @@ Public Module ModuleID
     Public Const INV = "10"
     Public Const CRL = "11"
 End Module
+Public Enum ItemHistoryProcess
+    Add = 5
+    Delete = 7
+    ChangeBibID = 8
+End Enum

@@ -19,6 +19,13 @@ Public Interface ItfPatronSearch
     ReadOnly Property sMemberID() As String
     ReadOnly Property sOfficerID() As String
     Property sSearchType() As Integer
+    Enum SearchBy
+        search_m_officerid = 1
+        search_m_memberid = 2
+    End Enum
+    Enum SearchType
+        OfficerSearch = 1
+    End Enum
 End Interface
 Public Interface ItfAcquisition
     ReadOnly Property getForm() As System.Windows.Forms.Form
@@ -45,6 +52,8 @@ Public Interface ItfSerialControl
 End Interface
 Public Interface ItfPatronRenew
     Function getForm(ByVal Userid As String) As System.Windows.Forms.Form
+    Function getFacultyName(ByVal facID As String) As String
+    Function getProgramName(ByVal ProgID As String) As String
 End Interface
 Public Interface ItfPatronDeposit
     Function getForm(ByVal Userid As String) As System.Windows.Forms.Form
@@ -71,6 +80,8 @@ Public Interface ItfItem
 End Interface
 Public Interface ItfItemList
     Function getForm(ByVal bibid As String) As System.Windows.Forms.Form
+    ReadOnly Property getBibID() As String
+    Sub deleteItem(ByVal itemid() As String)
 End Interface
 Public Interface ItfSrlSubscription
     Function getForm(ByVal bibID As String, ByVal holdingID As String, ByVal locationid As Integer, ByVal title As String, ByVal issn As String, ByVal lang As String, ByVal freq As String) As System.Windows.Forms.Form
@@ -93,7 +104,8 @@ Public Interface ItfHoldingsSearch
     ReadOnly Property getHoldingID() As String
 End Interface
 Public Interface ItfCatSearch
-    Function getForm(ByVal searchType As SearchFrom, ByVal searchKey As String, ByVal selectMode As SelectMode) As System.Windows.Forms.Form
+    Function getForm(ByVal searchType As SearchFrom, ByVal searchKey As String, Optional ByVal selectMode As SelectMode = SelectMode.Default) As System.Windows.Forms.Form
+    Sub AutoSearch(ByVal searchKey As String, ByVal searchType As SearchFrom)
     ReadOnly Property getBibID() As String
     ReadOnly Property getItemID() As String
 End Interface
@@ -101,6 +113,12 @@ Public Interface ItfMarcEditor
     Function NewBib() As System.Windows.Forms.Form
     Function getForm(ByVal bibid As String, ByVal m As OpenBibMode) As System.Windows.Forms.Form
     Function getForm(ByVal marc As Byte(), ByVal m As OpenBibMode) As System.Windows.Forms.Form
+    ReadOnly Property BibID() As String
+    ReadOnly Property SaveCompleted() As Boolean
+    Sub SetEditorMenu()
+    Function CheckExistTag(ByVal tagid As String, ByVal exceptrow As Integer) As Boolean
+    Function CheckMainEntry(ByVal exceptrow As Integer) As Boolean
+    Function CheckSeries(ByVal exceptrow As Integer) As Boolean
 End Interface
 Public Interface ItfArticleEditor
     Function getForm(ByVal checkinid As String, ByVal jmarcid As String, ByVal title As String, ByVal holdingID As String, ByVal unit As String, ByVal issn As String, ByVal m As OpenBibMode) As System.Windows.Forms.Form
@@ -136,6 +154,7 @@ Public Interface ItfMenu
 End Interface
 Public Interface ItfTemplateList
     Function getForm(ByVal templateType As BelsaVik.TemplateType) As System.Windows.Forms.Form
+    ReadOnly Property getTemplateType() As TemplateType
 End Interface
 Public Interface ItfArticleWseditor
     Function getForm(ByVal checkinid As String, ByVal jtitle As String, ByVal holdingID As String, ByVal unit As String, ByVal issn As String, ByVal m As SerialMode) As System.Windows.Forms.Form
