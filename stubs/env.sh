@@ -4,6 +4,8 @@
 export MONO_IOMAP=all
 # The Windows DLL stand-ins (libuser32.so, libwininet.so) in out/, for the modules in its sub-folders.
 export LD_LIBRARY_PATH="$(cd "$(dirname "${BASH_SOURCE[0]}")/.." && pwd)/out${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}"
+# Tahoma and Marlett, the fonts the forms name (Wine's, from fonts-wine; see stubs/fonts).
+export FONTCONFIG_FILE="$(cd "$(dirname "${BASH_SOURCE[0]}")" && pwd)/fonts/fonts.conf"
 if [ -z "${DISPLAY:-}" ]; then
     export DISPLAY=:77
     if ! xdpyinfo -display "$DISPLAY" >/dev/null 2>&1 && ! [ -e /tmp/.X11-unix/X77 ]; then
