@@ -11,8 +11,6 @@ Imports BelsaVik.Member
 Partial Public Class FrmMarcEditor
     Inherits BelsaVik._inheritForm
 
-    Public ReadOnly Property BibID As String
-
 #Region "DB Method"
     Private Function updateCompleteData(ByRef marcDict As Dictionary(Of String, List(Of String)), ByRef errs As List(Of String)) As Boolean
         Try

@@ -48,19 +48,6 @@ Partial Public NotInheritable Class FrmMarcEditor
 
     Private Const formID As Integer = 15
 
-#Region " Property "
-    ''' <summary>
-    ''' This stays Nothing until a caller sets it, so readers must allow for an unset record ID.
-    ''' </summary>
-    Public Property BibID As String
-
-    ''' <summary>
-    ''' This is False by default and only reports a save once something sets it. Reading it never
-    ''' triggers a save.
-    ''' </summary>
-    Public Property SaveCompleted As Boolean
-#End Region
-
 #End Region
 
 #Region "Private & Constant Variable"

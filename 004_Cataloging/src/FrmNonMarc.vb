@@ -74,10 +74,5 @@ Partial Public NotInheritable Class FrmNonMarc
     ''' names without regard to case, so both refer to the same namespace.
     ''' </summary>
     Private _dtLang As BelsaVik.CatData.LanguageDataTable
-    ''' <summary>
-    ''' This auto-implemented property starts as Nothing, so callers that concatenate or compare it
-    ''' must allow for that.
-    ''' </summary>
-    Private Property getMARC As String
 
 End Class

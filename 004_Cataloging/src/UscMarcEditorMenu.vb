@@ -3,8 +3,6 @@ Imports BelsaVik
 Partial Public Class UscMarcEditorMenu
     Inherits System.Windows.Forms.UserControl
 
-    Public Property BibID As String
-
     Public Event MenuOpenDraftFile As MenuOpenDraftFileEventHandler
     Public Event MenuOpenNonMarc As MenuOpenNonMarcEventHandler
     Public Event MenuMoveAuto As MenuMoveAutoEventHandler

@@ -95,13 +95,14 @@ Public Enum SearchFrom
     jsubject_alpha = 112
     jtitle_import = 113
     jmarcid_import = 114
-    ' The names the search screens of the parts use
+    ' The names the search screens of the parts use (Cataloging's search, browse and index types
+    ' stand for the values above; see FirstName)
     a_alpha = 172
     a_browse_alpha = 173
     a_import = 174
     a_import_alpha = 175
     a_import_browse_alpha = 176
-    Accnoitm = 177
+    Accnoitm = accessno
     AccnoitmSearch = 178
     advance = 179
     AgencyArabic = 180
@@ -110,34 +111,34 @@ Public Enum SearchFrom
     all = 183
     AllField = 184
     alpha = 185
-    ANAME = 186
+    ANAME = author_alpha
     AnyProper = 187
     AnyWord = 188
     Article = 189
     ArticleInUse = 190
     ArticleKeyword = 191
     author_import = 192
-    AUTHOR_KEY = 193
+    AUTHOR_KEY = author
     AuthorityAuthor = 194
     AuthorityEmployee = 195
     AuthoritySubject = 196
     AuthorityTitle = 197
     b_alpha = 198
-    B_Author = 199
+    B_Author = author_alpha
     B_AuthorSearch = 200
     b_import = 201
     b_import_alpha = 202
-    B_Scall = 203
-    B_Subject = 204
+    B_Scall = callnumber_browse
+    B_Subject = subject_alpha
     B_SubjectSearch = 205
-    B_Subjrct = 206
-    B_Title = 207
+    B_Subjrct = journal
+    B_Title = title_alpha
     B_TitleSearch = 208
-    barcode_alpha = 209
+    barcode_alpha = barcode_browse
     BarcodeSearch = 210
     BIB_ID = 211
     BIB_ID_EXT = 212
-    bibid_alpha = 213
+    bibid_alpha = bibid_browse
     bibid_keyword = 214
     Bibid_Related = 215
     BibIDSearch = 216
@@ -145,9 +146,9 @@ Public Enum SearchFrom
     Bookcode_All = 218
     Bookcode_Key = 219
     browse = 220
-    Call_number = 221
-    CALLNO = 222
-    callno_alpha = 223
+    Call_number = callnumber
+    CALLNO = callnumber
+    callno_alpha = callnumber_browse
     callno_Dewey = 224
     callno_Dewey_kw = 225
     callno_LC = 226
@@ -165,7 +166,7 @@ Public Enum SearchFrom
     creator = 238
     creatorKeyword = 239
     Crossref = 240
-    DDC = 241
+    DDC = 11
     downloadmattype_browse = 242
     downloadname_browse = 243
     ejindex = 244
@@ -181,9 +182,9 @@ Public Enum SearchFrom
     HoldingStatSearch = 254
     HoldingVolChrnSearch = 255
     HoldingYearSearch = 256
-    ICOS = 257
+    ICOS = title_alpha
     ill_keyword = 258
-    ISBN = 259
+    ISBN = isbnissn
     Isbn_All = 260
     isbn_alpha = 261
     Isbn_Key = 262
@@ -198,7 +199,7 @@ Public Enum SearchFrom
     ISSNSearch = 271
     Item = 272
     ItemCallNoSearch = 273
-    itemid_alpha = 274
+    itemid_alpha = itemid_browse
     ItemIDSearch = 275
     ItemLocationSearch = 276
     ItemStatSearch = 277
@@ -208,7 +209,7 @@ Public Enum SearchFrom
     JMARC_ID_ISSN = 281
     JmarcId_CurrentUse = 282
     JmarcidInUse = 283
-    JNAME = 284
+    JNAME = journal
     Journal_index = 285
     Journal_index_normalsearch = 286
     KeyAll = 287
@@ -238,34 +239,34 @@ Public Enum SearchFrom
     NAME_SUBJECTS_MENU = 311
     NAME_TITLES = 312
     NAME_TITLES_MENU = 313
-    NAMEA = 314
+    NAMEA = author_browse
     namedevent_browse = 315
     new_journal = 316
     newbook = 317
     OwnerLibrarySearch = 318
     OwnerProvinceSearch = 319
     Phase = 320
-    REGNO = 321
-    regno_alpha = 322
+    REGNO = accessno
+    regno_alpha = accessno_browse
     s_alpha = 323
     s_import_alpha = 324
-    searchAccession = 325
-    searchAccession_alpha = 326
-    searchAuthor = 327
-    searchAuthor_alpha = 328
-    searchAuthor_browse = 329
-    searchBarcode = 330
-    searchBarcode_alpha = 331
-    searchCallNo = 332
-    searchCallNo_alpha = 333
-    searchControlNo = 334
-    searchControlNo_alpha = 335
-    searchISBN = 336
-    searchItemID = 337
-    searchItemID_alpha = 338
-    searchName = 339
-    searchName_alpha = 340
-    searchName_browse = 341
+    searchAccession = accessno
+    searchAccession_alpha = accessno_browse
+    searchAuthor = author
+    searchAuthor_alpha = author_alpha
+    searchAuthor_browse = author_browse
+    searchBarcode = barcode
+    searchBarcode_alpha = barcode_browse
+    searchCallNo = callnumber
+    searchCallNo_alpha = callnumber_browse
+    searchControlNo = bibid
+    searchControlNo_alpha = bibid_browse
+    searchISBN = isbnissn
+    searchItemID = itemid
+    searchItemID_alpha = itemid_browse
+    searchName = title
+    searchName_alpha = title_alpha
+    searchName_browse = title_browse
     SearchQBibID = 342
     SearchQBibIDMatch = 343
     SearchQHoldingID = 344
@@ -276,10 +277,10 @@ Public Enum SearchFrom
     SearchQTitle = 349
     searchRecID = 350
     SearchStandardNumber = 351
-    searchSubject = 352
-    searchSubject_alpha = 353
-    searchSubject_browse = 354
-    searchTitle = 355
+    searchSubject = subject
+    searchSubject_alpha = subject_alpha
+    searchSubject_browse = subject_browse
+    searchTitle = journal
     Serial_alpha = 356
     Serial_eisbnin = 357
     Serial_eissnin = 358
@@ -298,7 +299,7 @@ Public Enum SearchFrom
     SIS_JOURNALS = 371
     SIS_TITLES = 372
     SIS_TITLES_ID = 373
-    STAND_NO = 374
+    STAND_NO = isbnissn
     subject2 = 375
     subject_all = 376
     subject_browse_all = 377
@@ -306,11 +307,11 @@ Public Enum SearchFrom
     subject_browse_topic = 379
     subject_corp = 380
     subject_import = 381
-    SUBJECT_KEY = 382
+    SUBJECT_KEY = subject
     subject_sername = 383
     subject_topic = 384
-    SUBJECTA = 385
-    SUBJECTH = 386
+    SUBJECTA = subject_browse
+    SUBJECTH = subject_alpha
     SubjectSearch = 387
     sug_author = 388
     sug_isbn = 389
@@ -321,13 +322,13 @@ Public Enum SearchFrom
     Title_Correct = 394
     Title_Former = 395
     title_import = 396
-    TITLE_KEY = 397
+    TITLE_KEY = title
     title_keyword = 398
     title_kw = 399
     Title_New = 400
     Title_Other = 401
     Title_Series = 402
-    TITLEA = 403
+    TITLEA = title_browse
     TitleKeyword = 404
     TitleKeyword_Correct = 405
     TitleKeyword_Wrong = 406
@@ -355,7 +356,6 @@ Public Enum AdvSearchFrom
     jsubject
     ' The names the advanced search screens of the parts use
     Accno
-    Accnoitm
     AgencyArabic
     AgencyEnglish
     AgencyThai
@@ -366,7 +366,6 @@ Public Enum AdvSearchFrom
     Branch
     BRANCH_ID
     Callno
-    CallNumberN
     ContainAttachment
     eIsbn
     eIssn
@@ -375,19 +374,13 @@ Public Enum AdvSearchFrom
     ISBN
     Isn
     Issn
-    ISSNISBN
     ISSNS
     Jnl_Issn
     Jnl_Language
     Jnl_Title
-    JournalName
     Keyword
-    LANGCODE
     Loc_Id
-    LocationID
     Locations
-    Mattype
-    MattypeID
     NAME_AUTHORS
     NAME_JOURNALS
     NAME_SUBJECTS
@@ -398,7 +391,16 @@ Public Enum AdvSearchFrom
     Serial_Creator
     Serial_Subject
     Series
-    SubjectFrom
+    ' Cataloging's advanced-search field tags for the fields above
+    Accnoitm = Accno
+    CallNumberN = Callno
+    ISSNISBN = ISBN
+    JournalName = title
+    LANGCODE = language
+    LocationID = location
+    Mattype = material
+    MattypeID = material
+    SubjectFrom = subject
 End Enum
 Public Enum SelectMode
     NoSelect = 0
@@ -559,8 +561,8 @@ Public Enum RecordSource
     Cataloging = Database
     Zbib = ZClient
     FromNewTag = UnoinCat
+    BibID = Database
     None
-    BibID
     Catalog_New
     Catalog_Original
     COLIS
@@ -602,3 +604,14 @@ Public Enum ItemHistoryProcess
     Delete = 7
     ChangeBibID = 8
 End Enum
+''' <summary>
+''' The name an enum value is first declared under. The parts call one value by several names
+''' and Enum.ToString may return any of them, while the search code builds its index table names
+''' (lib_i/lib_p + title, author, subject_browse, ...) from the name.
+''' </summary>
+Public Module EnumName
+    Public Function FirstName(ByVal value As [Enum]) As String
+        Return (From f As FieldInfo In value.GetType().GetFields(BindingFlags.Public Or BindingFlags.Static)
+                Where f.GetValue(Nothing).Equals(value) Order By f.MetadataToken Select f.Name).First()
+    End Function
+End Module
