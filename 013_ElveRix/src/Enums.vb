@@ -13,3 +13,11 @@ Public Enum NevigateState
     [Next] = 2
     Last = 3
 End Enum
+
+''' <summary>
+''' The actionid written to lib_ptofficerhistory for a change to an officer account (the
+''' unlock in AdministrativeTool writes 2 as well).
+''' </summary>
+Public Enum ActionControl
+    Update = 2
+End Enum

@@ -62,7 +62,7 @@ Public NotInheritable Class FrmNoteViewer
         ' Stored viewer IDs that match no active group are never shown, so OK will not return
         ' them.
         Dim viewers = (From o As DataRow In dtData
-                       Select o.Item("viewer").ToString)
+                       Select viewer = o.Item("viewer").ToString)
         ' Runs from the last index because matched items are removed from lsbAll inside the loop;
         ' counting up would skip the item after each removal.
         For i = lsbAll.Items.Count - 1 To 0 Step -1

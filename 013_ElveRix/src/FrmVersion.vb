@@ -10,6 +10,7 @@ Public NotInheritable Class FrmVersion
         ' Add any initialization after the InitializeComponent() call.
         lblBuild.Text = LocalSettings.Default.BuildDate
         getVersionInfo()
+        bgwVersion.RunWorkerAsync()
 
     End Sub
 
