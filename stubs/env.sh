@@ -16,3 +16,5 @@ fi
 # The Solr stand-in and the Z39.50 server (Zebra) that the program reaches through its settings.
 . stubs/solr/serve.sh
 . stubs/zebra/serve.sh
+# A printer (Debian's CUPS with cups-pdf) for the print screens and the report viewer.
+. stubs/printer/serve.sh
