@@ -18,3 +18,6 @@ fi
 . stubs/zebra/serve.sh
 # A printer (Debian's CUPS with cups-pdf) for the print screens and the report viewer.
 . stubs/printer/serve.sh
+# The web-service stand-ins, the file server and the mail sink (see README).
+. stubs/soap/serve.sh
+. stubs/files/serve.sh
