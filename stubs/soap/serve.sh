@@ -19,4 +19,6 @@ soap_start 8091 /usr/bin/python3 stubs/lmsservice/server.py 8091 out/servers
 soap_start 8092 /usr/bin/python3 stubs/walaiclm3service/server.py 8092 out/servers
 soap_start 8093 /usr/bin/python3 stubs/authservice/server.py 8093 out/servers
 soap_start 8094 /usr/bin/python3 stubs/NORVILORService/server.py 8094 127.0.0.1 1521 "$soap_db" dbalib "$soap_dbpwd"
-[ -f out/IndexHost.exe ] && soap_start 8095 mono out/IndexHost.exe 8095 127.0.0.1 "$soap_db" dbalib "$soap_dbpwd"
+if [ -f out/IndexHost.exe ]; then
+    soap_start 8095 mono out/IndexHost.exe 8095 127.0.0.1 "$soap_db" dbalib "$soap_dbpwd"
+fi
