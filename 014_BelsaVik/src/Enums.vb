@@ -615,3 +615,9 @@ Public Module EnumName
                 Where f.GetValue(Nothing).Equals(value) Order By f.MetadataToken Select f.Name).First()
     End Function
 End Module
+Public Enum RetrieveType
+    filename = 1
+End Enum
+Public Enum SolrFilter
+    Begin = 0
+End Enum

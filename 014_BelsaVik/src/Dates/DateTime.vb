@@ -9,8 +9,9 @@ Namespace Dates
         ''' <summary>
         ''' The same format string is used as a .NET format when offline and as an Oracle to_char
         ''' mask when online. The two syntaxes differ, so a given string may only work in one mode.
+        ''' Without arguments it gives the Gregorian date and time as "yyyyMMdd hh24miss".
         ''' </summary>
-        Public Shared Function GetServerDateTime(ByVal format As String, ByVal isThai As Boolean) As String
+        Public Shared Function GetServerDateTime(Optional ByVal format As String = "yyyyMMdd hh24miss", Optional ByVal isThai As Boolean = False) As String
 
             If PublicVar.OfflineMode Then
                 If isThai Then

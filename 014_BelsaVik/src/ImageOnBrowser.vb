@@ -1,11 +1,23 @@
 Imports System.Windows.Forms
 
-Friend Class ImageOnBrowser
+Public Class ImageOnBrowser
     ''' <summary>
     ''' Hooks DocumentCompleted before navigating so the handler sees the load. On a left-button
     ''' release over the page, mouseup is invoked with args.
     ''' </summary>
-    Sub NavigateUrl(ByRef wbs As WebBrowser, ByVal url As String, ByVal handcursor As Boolean, tooltip As String, mouseup As [Delegate], ParamArray args() As Object)
+    Public Sub NavigateUrl(ByRef wbs As WebBrowser, ByVal url As String, ByVal handcursor As Boolean, tooltip As String, mouseup As [Delegate], ParamArray args() As Object)
+        NavigateUrl(wbs, url, handcursor, tooltip, "", mouseup, args)
+    End Sub
+
+    ''' <summary>
+    ''' As above, but a page without an image shows errorUrl (a local file path) instead of the
+    ''' placeholder cover.
+    ''' </summary>
+    Public Sub NavigateUrl(ByRef wbs As WebBrowser, ByVal url As String, ByVal handcursor As Boolean, Optional tooltip As String = "", Optional errorUrl As String = "", Optional mouseup As [Delegate] = Nothing)
+        NavigateUrl(wbs, url, handcursor, tooltip, errorUrl, mouseup, New Object() {})
+    End Sub
+
+    Public Sub NavigateUrl(ByRef wbs As WebBrowser, ByVal url As String, ByVal handcursor As Boolean, tooltip As String, errorUrl As String, mouseup As [Delegate], ParamArray args() As Object)
         AddHandler wbs.DocumentCompleted, Sub(s As Object, e As WebBrowserDocumentCompletedEventArgs)
                                               Dim wbc As WebBrowser = DirectCast(s, WebBrowser)
                                               If wbc.Document.Body.InnerHtml Is Nothing Then
@@ -26,7 +38,7 @@ Friend Class ImageOnBrowser
                                                   If e.Url.IsFile = False Then
                                                       ' getDefaultCover escapes spaces as %20, and
                                                       ' decoding restores the real path for File.Exists.
-                                                      Dim deffile As String = System.Web.HttpUtility.UrlDecode(getDefaultCover())
+                                                      Dim deffile As String = System.Web.HttpUtility.UrlDecode(If(errorUrl = "", getDefaultCover(), errorUrl))
                                                       If IO.File.Exists(deffile) Then
                                                           wbc.Navigate(String.Concat("file:///", deffile))
                                                       Else
@@ -90,7 +102,7 @@ Friend Class ImageOnBrowser
         Dim defFile As String = My.Application.Info.DirectoryPath + "/NoImageBook.png"
         If IO.File.Exists(defFile) = False Then
             Using memStream As New IO.MemoryStream
-                My.Resources.NoImageBook.Save(memStream, Imaging.ImageFormat.Png)
+                My.Resources.noimage.Save(memStream, Imaging.ImageFormat.Png)
                 Dim binWrite As New IO.BinaryWriter(IO.File.OpenWrite(defFile))
                 binWrite.Write(memStream.ToArray())
                 binWrite.Flush()
