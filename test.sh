@@ -3,5 +3,6 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build ElveRix.slnx -nologo -v q
+export ELVERIX_DB_RELOAD=1
 . stubs/env.sh
 dotnet test ElveRix.slnx --no-build -nologo -v q

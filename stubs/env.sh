@@ -13,6 +13,8 @@ if [ -z "${DISPLAY:-}" ]; then
         sleep 1
     fi
 fi
+# The database: MariaDB in Oracle mode on 127.0.0.1:1521, database $ELVERIX_DB (stubs/mariadb/start.sh).
+bash "$(dirname "${BASH_SOURCE[0]}")/mariadb/start.sh"
 # The Solr stand-in and the Z39.50 server (Zebra) that the program reaches through its settings.
 . stubs/solr/serve.sh
 . stubs/zebra/serve.sh
