@@ -136,6 +136,13 @@ Public NotInheritable Class FrmInputBox
         AddControl(l, cb)
 
     End Sub
+    ''' <summary>
+    ''' The same combo with the default before the list, the order Cataloging's callers (and
+    ''' Authority's own copy of this form) pass them in.
+    ''' </summary>
+    Public Sub addComboBox(ByVal label As String, ByVal defaultValue As String, ByVal expectValue As List(Of String))
+        addComboBox(label, expectValue, defaultValue)
+    End Sub
 
 #Region "Underline"
     ''' <summary>

@@ -68,6 +68,18 @@ Public Class WindowsAlphaSlide
         SetLayeredWindowAttributes(m_Form.Handle, 0, 255 * TransAlpha / 100, LWA.Alpha)
     End Sub
 
+    ''' <summary>
+    ''' Handlers for the window's Activated and Deactivate events: the window is opaque while it is
+    ''' active and half transparent while another window has the focus.
+    ''' </summary>
+    Public Sub ShowBackGround(ByVal sender As Object, ByVal e As EventArgs)
+        SetActiveAlpha(100)
+    End Sub
+
+    Public Sub HideBackGround(ByVal sender As Object, ByVal e As EventArgs)
+        SetActiveAlpha(60)
+    End Sub
+
     Public Property Location() As Point
         Get
             Return m_Form.Location

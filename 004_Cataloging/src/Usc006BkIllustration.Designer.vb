@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 <Global.System.ComponentModel.ToolboxItem(False)> _
-Public NotInheritable Class Usc006BkIllustration
+Partial Public NotInheritable Class Usc006BkIllustration
     Inherits System.Windows.Forms.UserControl
 
     'UserControl overrides dispose to clean up the component list.
