@@ -116,8 +116,10 @@ Public Class FileUploader
         Try
             Dim target As String = FileOperator.Combine(url, If(folder = "", fileName, folder.Trim("/"c) & "/" & fileName))
             If url.StartsWith("ftp:", StringComparison.OrdinalIgnoreCase) Then
-                Dim path As String = url.TrimEnd("/"c)
-                For Each part As String In folder.Split(New Char() {"/"c}, StringSplitOptions.RemoveEmptyEntries)
+                ' Every folder on the way is made, the url's own included; one already there fails harmlessly.
+                Dim root As New Uri(url)
+                Dim path As String = root.GetLeftPart(UriPartial.Authority)
+                For Each part As String In (root.AbsolutePath & "/" & folder).Split(New Char() {"/"c}, StringSplitOptions.RemoveEmptyEntries)
                     path &= "/" & part
                     Try
                         Using res As WebResponse = FileOperator.Request(path, WebRequestMethods.Ftp.MakeDirectory).GetResponse()
