@@ -45,8 +45,8 @@ Public NotInheritable Class FrmMenu : Implements ItfMenu
                     ' are children of nodeEditList.
                     Case RecordType.Authority.ToString : treMenu_NodeMouseClick(Nothing, New TreeNodeMouseClickEventArgs(treMenu.Nodes.Find("nodeauthority", True).FirstOrDefault, Windows.Forms.MouseButtons.Left, 1, 0, 0))
                     Case RecordType.Bibliographic.ToString : treMenu_NodeMouseClick(Nothing, New TreeNodeMouseClickEventArgs(treMenu.Nodes.Find("nodebib", True).FirstOrDefault, Windows.Forms.MouseButtons.Left, 1, 0, 0))
-                    Case RecordType.Holdings.ToString : treMenu_NodeMouseClick(Nothing, New TreeNodeMouseClickEventArgs(treMenu.Nodes.Find("nodeholdings", True).FirstOrDefault, Windows.Forms.MouseButtons.Left, 1, 0, 0))
-                    Case RecordType.Journal.ToString : treMenu_NodeMouseClick(Nothing, New TreeNodeMouseClickEventArgs(treMenu.Nodes.Find("nodejournal", True).FirstOrDefault, Windows.Forms.MouseButtons.Left, 1, 0, 0))
+                    Case RecordType.Holding.ToString : treMenu_NodeMouseClick(Nothing, New TreeNodeMouseClickEventArgs(treMenu.Nodes.Find("nodeholdings", True).FirstOrDefault, Windows.Forms.MouseButtons.Left, 1, 0, 0))
+                    Case RecordType.Journal_Index.ToString : treMenu_NodeMouseClick(Nothing, New TreeNodeMouseClickEventArgs(treMenu.Nodes.Find("nodejournal", True).FirstOrDefault, Windows.Forms.MouseButtons.Left, 1, 0, 0))
                 End Select
             Case Else
                 ' The test uses exact type identity rather than TypeOf, so a subclass window is
@@ -133,9 +133,9 @@ Public NotInheritable Class FrmMenu : Implements ItfMenu
                 End If
 
             Case "nodeholdings"
-                Dim Frm = BelsaVik.PublicVar.MainForm.MdiChildren.Where(Function(c) TypeOf c Is FrmRecordHandle AndAlso DirectCast(c, FrmRecordHandle).recordType = RecordType.Holdings).FirstOrDefault
+                Dim Frm = BelsaVik.PublicVar.MainForm.MdiChildren.Where(Function(c) TypeOf c Is FrmRecordHandle AndAlso DirectCast(c, FrmRecordHandle).recordType = RecordType.Holding).FirstOrDefault
                 If Frm Is Nothing Then
-                    Dim newForm As New FrmRecordHandle(RecordType.Holdings)
+                    Dim newForm As New FrmRecordHandle(RecordType.Holding)
                     newForm.MdiParent = PublicVar.MainForm
                     newForm.WindowState = FormWindowState.Maximized
                     newForm.Show()
@@ -144,9 +144,9 @@ Public NotInheritable Class FrmMenu : Implements ItfMenu
                 End If
 
             Case "nodejournal"
-                Dim Frm = BelsaVik.PublicVar.MainForm.MdiChildren.Where(Function(c) TypeOf c Is FrmRecordHandle AndAlso DirectCast(c, FrmRecordHandle).recordType = RecordType.Journal).FirstOrDefault
+                Dim Frm = BelsaVik.PublicVar.MainForm.MdiChildren.Where(Function(c) TypeOf c Is FrmRecordHandle AndAlso DirectCast(c, FrmRecordHandle).recordType = RecordType.Journal_Index).FirstOrDefault
                 If Frm Is Nothing Then
-                    Dim newForm As New FrmRecordHandle(RecordType.Journal)
+                    Dim newForm As New FrmRecordHandle(RecordType.Journal_Index)
                     newForm.MdiParent = PublicVar.MainForm
                     newForm.WindowState = FormWindowState.Maximized
                     newForm.Show()
