@@ -2,6 +2,8 @@
 # A display for WinForms (Xvfb), backslash paths as the code writes them (MONO_IOMAP), the Windows
 # DLL stand-ins.
 export MONO_IOMAP=all
+# The WinForms WebBrowser's engine: stubs/mono-webkit (out/mono-webkit.dll), which Mono loads for "webkit".
+export MONO_BROWSER_ENGINE=webkit
 # The Windows DLL stand-ins (libuser32.so, libwininet.so) in out/, for the modules in its sub-folders.
 export LD_LIBRARY_PATH="$(cd "$(dirname "${BASH_SOURCE[0]}")/.." && pwd)/out${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}"
 # Tahoma and Marlett, the fonts the forms name (Wine's, from fonts-wine; see stubs/fonts).
