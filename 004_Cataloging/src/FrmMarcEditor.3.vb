@@ -188,7 +188,7 @@ Partial Public NotInheritable Class FrmMarcEditor
         ' Mid is 1-based, so these are leader positions 06 (record type) and 07 (bibliographic
         ' level). The label shows the enum's Description attribute, or its name if there is none.
         Dim mat As MatType = getMatType(Mid(txtLeader.Text, 7, 1), Mid(txtLeader.Text, 8, 1))
-        Dim cls = From att As DescriptionAttribute In GetType(MatType).GetField(mat.ToString()).GetCustomAttributes(GetType(DescriptionAttribute), False)
+        Dim cls = From att As DescriptionAttribute In GetType(MatType).GetField(mat.ToString()).GetCustomAttributes(GetType(DescriptionAttribute), False).Cast(Of DescriptionAttribute)()
         Dim attr = cls.FirstOrDefault
         If attr IsNot Nothing Then
             lblMatType.Text = attr.Description
@@ -312,7 +312,7 @@ Partial Public NotInheritable Class FrmMarcEditor
         dgvWorkSheet.SuspendLayout()
         ' Tags are ordered as strings. Repeated fields keep their order within a tag.
         For Each de In (From entry In dict Order By entry.Key)
-            For Each data In de.Value
+            For Each data As String In de.Value
                 d = data.Replace(Chr(30), "")
                 ' The authority link arrives as pseudo-subfield "_" and is stripped from the field
                 ' data.

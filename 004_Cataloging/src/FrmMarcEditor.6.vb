@@ -169,6 +169,15 @@ Partial Public Class FrmMarcEditor
         End Try
 
     End Sub
+    ''' <summary>
+    ''' Pasted field data that does not begin with a subfield code gets the code and "a" in front,
+    ''' as the offline worksheet does (FrmNewOffline.fillSubfield_A): "Title" becomes "$aTitle".
+    ''' </summary>
+    Private Function addSubfieldA(ByVal data As String) As String
+        If Regex.IsMatch(Trim(Mid(data, 1, 2)), Regex.Escape(LibConfig.SubfieldCode) & "[0-9a-z]") Then Return data
+        Return LibConfig.SubfieldCode & "a" & data
+    End Function
+
     Private Sub pasteContent()
         Dim clipStr As String = ""
         Dim replaceSFStr As String = ""

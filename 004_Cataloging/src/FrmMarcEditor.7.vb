@@ -482,7 +482,7 @@ Partial Public Class FrmMarcEditor
         openMARCFile(filename)
     End Sub
     Private Sub mnuEditor_MenuOpenMetaFile(filename As String) Handles mnuEditor.MenuOpenMetaFile
-        openWalaiDC(filename)
+        openNorvilorDC(filename)
     End Sub
     Private Sub mnuEditor_MenuOpenMediaFile(filename As String) Handles mnuEditor.MenuOpenMediaFile
         openMediaFile(filename)

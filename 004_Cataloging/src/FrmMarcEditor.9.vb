@@ -134,7 +134,7 @@ Partial Public NotInheritable Class FrmMarcEditor
         ' Control fields 001 to 009 get no indicator menu.
         If (CStr(curRow.Cells(ColTag.Name).Value) > "009") Then
             'Create Indicator 1 And 2
-            AddHandler mnuInd.ItemClicked, Sub(s1, e1 As ToolStripItemClickedEventArgs)
+            AddHandler mnuInd.ItemClicked, Sub(s1 As Object, e1 As ToolStripItemClickedEventArgs)
                                                ' The item text begins with the code, so the first
                                                ' character is what gets stored, for example "#"
                                                ' from "# Undefined".

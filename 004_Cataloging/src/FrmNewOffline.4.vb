@@ -61,7 +61,7 @@ Partial Public Class FrmNewOffline
                                     Continue For
                             End Select
 
-                            If Not Text.RegularExpressions.Regex.IsMatch(CStr(chars(i)), patterns(i)) Then
+                            If Not System.Text.RegularExpressions.Regex.IsMatch(CStr(chars(i)), patterns(i)) Then
                                 errors = errors & vbNewLine & getMessage("leader ตำแหน่งที่ {0} ข้อมูลไม่ถูกต้อง", i.ToString("00"))
                             End If
                         Next
@@ -91,7 +91,7 @@ Partial Public Class FrmNewOffline
                                     errors = errors & vbNewLine & "เขตข้อมูล 008 ตำแหน่งที่ 15-17 ข้อมูลไม่ถูกต้อง"
                                 End If
                             Else
-                                If Text.RegularExpressions.Regex.IsMatch(loc, "((tha)|(us\s)|(us#)|(usa))", Text.RegularExpressions.RegexOptions.IgnoreCase) Then
+                                If System.Text.RegularExpressions.Regex.IsMatch(loc, "((tha)|(us\s)|(us#)|(usa))", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
                                     errors = errors & vbNewLine & "เขตข้อมูล 008 ตำแหน่งที่ 15-17 ข้อมูลไม่ถูกต้อง"
                                 End If
                             End If
@@ -108,7 +108,7 @@ Partial Public Class FrmNewOffline
 
                             ' An 008 shorter than 40 characters gives an empty string here, which
                             ' fails the match and is reported.
-                            If Not Text.RegularExpressions.Regex.IsMatch(Mid(marc, 40, 1), "[#cdu\|]") Then
+                            If Not System.Text.RegularExpressions.Regex.IsMatch(Mid(marc, 40, 1), "[#cdu\|]") Then
                                 errors = errors & vbNewLine & "เขตข้อมูล 008 ตำแหน่งที่ 39 ข้อมูลไม่ถูกต้อง"
                             End If
                         End If
@@ -134,7 +134,7 @@ Partial Public Class FrmNewOffline
 
                             Select Case kv.Key
                                 Case "020", "250", "260"
-                                    If Not Text.RegularExpressions.Regex.IsMatch(id1, "[#23]") Then
+                                    If Not System.Text.RegularExpressions.Regex.IsMatch(id1, "[#23]") Then
                                         errors = errors & vbNewLine & getMessage("เขตข้อมูล {0} ตัวบ่งชิ้ตำแหน่งที่ 1 ข้อมูลไม่ถูกต้อง", kv.Key)
                                     End If
                                     If id2 <> "#" Then
@@ -167,7 +167,7 @@ Partial Public Class FrmNewOffline
                                     For Each v As String In skv.Value
                                         ' Punctuation, symbols and whitespace are removed first,
                                         ' so a value such as " : " counts as empty.
-                                        If Text.RegularExpressions.Regex.Replace(v, re, "").Trim.Length = 0 Then
+                                        If System.Text.RegularExpressions.Regex.Replace(v, re, "").Trim.Length = 0 Then
                                             errors = errors & vbNewLine & getMessage("เขตข้อมูล {0} เขตข้อมูลย่อย {1} ไม่มีข้อมูล", kv.Key, skv.Key)
                                         End If
                                     Next

@@ -40,6 +40,10 @@ Partial Public NotInheritable Class FrmSearch
         Property parent As SearchResult
         Property recno As String
         Property level As Integer
+        ' Filled when a heading or a bib row is expanded (nodeExpand)
+        Property pubbeyear As String
+        Property barcode As String
+        Property canAdjustBarcode As Boolean
     End Class
     Public Class Mattypes
         Public MattypeID As String

@@ -96,7 +96,7 @@ Public NotInheritable Class FrmViewRDA
             ' The leader variable is reused to hold the $h subfield. The match runs up to the next
             ' control character, which is the next subfield delimiter, so only $h is cut from the
             ' first 245.
-            leader = Text.RegularExpressions.Regex.Match(dict("245")(0), "(\x1F[h])[^\p{C}]+").ToString
+            leader = System.Text.RegularExpressions.Regex.Match(dict("245")(0), "(\x1F[h])[^\p{C}]+").ToString
             If leader <> "" Then dict("245")(0) = dict("245")(0).Replace(leader, "")
         End If
 

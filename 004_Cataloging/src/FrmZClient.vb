@@ -132,9 +132,9 @@ Public Class FrmZClient : Inherits BelsaVik._inheritForm
                     If itm.TagID <= "009" Then
                         Dim markRed As String = _
                             marcRec(itm.TagID).FirstOrDefault(Function(kv) _
-                                         Text.RegularExpressions.Regex.IsMatch(kv, _
-                                        "(" & Text.RegularExpressions.Regex.Escape(searchkey) & ")", _
-                                         Text.RegularExpressions.RegexOptions.IgnoreCase))
+                                         System.Text.RegularExpressions.Regex.IsMatch(kv, _
+                                        "(" & System.Text.RegularExpressions.Regex.Escape(searchkey) & ")", _
+                                         System.Text.RegularExpressions.RegexOptions.IgnoreCase))
                         If markRed IsNot Nothing AndAlso markRed <> "" Then
                             result = markRed
                             Return result
@@ -176,7 +176,7 @@ Public Class FrmZClient : Inherits BelsaVik._inheritForm
             If marcRec.ContainsKey("245") Then
                 ' Mid is 1-based, so 3 skips the indicators. Each delimiter and its code becomes a
                 ' space.
-                result = Text.RegularExpressions.Regex.Replace( _
+                result = System.Text.RegularExpressions.Regex.Replace( _
                          Mid(marcRec("245")(0), 3), "\x1F.", " ").Trim
             Else
                 result = ""
@@ -194,7 +194,7 @@ Public Class FrmZClient : Inherits BelsaVik._inheritForm
     ''' parsed, the entries added so far are returned, never Nothing.
     ''' </summary>
     Private Function extractMarc(ByVal marc As String) As Dictionary(Of String, List(Of String))
-        Dim directory As Text.RegularExpressions.MatchCollection = Nothing
+        Dim directory As System.Text.RegularExpressions.MatchCollection = Nothing
         Dim datafields As String() = {}
         Dim f As String = ""
         Dim result As New Dictionary(Of String, List(Of String))
@@ -206,7 +206,7 @@ Public Class FrmZClient : Inherits BelsaVik._inheritForm
 
             Dim RecordDirectoryClass As String = marc.Substring(0, marc.IndexOf(Chr(30)))
             marc = marc.Remove(0, marc.IndexOf(Chr(30)) + 1).Replace(Chr(29), "")
-            directory = Text.RegularExpressions.Regex.Matches(RecordDirectoryClass, ".{12}")
+            directory = System.Text.RegularExpressions.Regex.Matches(RecordDirectoryClass, ".{12}")
 
             ' Trimming the trailing 0x1E first stops Split from adding an empty last field.
             datafields = marc.Trim(Chr(30)).Split(Chr(30))

@@ -743,4 +743,72 @@ Module GlobalFunction
         Return New BooleanArgs(messages.Count = 0, messages)
     End Function
 
+    ''' <summary>
+    ''' Splits only on LF, so CRLF text keeps a CR at each line end. For the two merged layouts, a
+    ''' non-blank line that does not start a field is trimmed and appended to the previous field
+    ''' with no separator, and lines before the first field are dropped. Other layouts are returned
+    ''' unmerged.
+    ''' </summary>
+    Public Function resolveNewLine(pattern As String, data As String) As List(Of String)
+        Dim ls_replace As New List(Of String)
+        Dim lstmarc As New List(Of String)
+        Dim rgx As Text.RegularExpressions.Regex
+        ls_replace.AddRange(System.Text.RegularExpressions.Regex.Split(data, "\n"))
+        Select Case pattern
+            Case "INNOPAC UnNormalform"
+                For ls_num As Integer = 0 To ls_replace.Count - 1
+                    Try
+                        If Trim(ls_replace(ls_num)) <> "" Then
+                            rgx = New Text.RegularExpressions.Regex("^[0-9]{3}", System.Text.RegularExpressions.RegexOptions.None)
+                            If rgx.IsMatch(Mid(ls_replace(ls_num), 1, 3)) Then
+                                lstmarc.Add(ls_replace(ls_num))
+                            Else
+                                If ls_num > 0 AndAlso lstmarc.Count > 0 Then
+                                    If Trim(ls_replace(ls_num)) <> "" Then
+                                        lstmarc(lstmarc.Count - 1) &= Trim(Replace(Replace(ls_replace(ls_num), ChrW(10), ""), ChrW(13), ""))
+                                    End If
+                                End If
+                            End If
+                        End If
+                    Catch ex As Exception
+                        ' An error on one line is reported and the loop moves on to the next line.
+                        MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", 7, 14, "1") & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    End Try
+                Next
+                ls_replace = lstmarc
+            Case "Horizon"
+                For ls_num As Integer = 0 To ls_replace.Count - 1
+                    Try
+                        If Trim(ls_replace(ls_num)) <> "" Then
+                            ' Only a line of three digits, ':', a space and a tab followed
+                            ' directly by a line break starts a field here.
+                            rgx = New Text.RegularExpressions.Regex("^\d{3}[:][ ][\t][\n\r]", System.Text.RegularExpressions.RegexOptions.None)
+                            If rgx.IsMatch(ls_replace(ls_num)) Then
+                                lstmarc.Add(ls_replace(ls_num))
+                            Else
+                                If ls_num > 0 AndAlso lstmarc.Count > 0 Then
+                                    If Trim(ls_replace(ls_num)) <> "" Then
+                                        lstmarc(lstmarc.Count - 1) &= Trim(Replace(Replace(ls_replace(ls_num), ChrW(10), ""), ChrW(13), ""))
+                                        ' Removes the CR that the tag line still carried.
+                                        lstmarc(lstmarc.Count - 1) = Trim(Replace(Replace(lstmarc(lstmarc.Count - 1), ChrW(10), ""), ChrW(13), ""))
+                                    End If
+                                End If
+                            End If
+                        End If
+                    Catch ex As Exception
+                        MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", 7, 14, "1") & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    End Try
+                Next
+                ls_replace = lstmarc
+        End Select
+        Return ls_replace
+    End Function
+
+    ''' <summary>
+    ''' Whether the barcodes listed under a search can be adjusted: only when the search is limited
+    ''' to the officer's own location.
+    ''' </summary>
+    Public Function CheckBarcodeEditable(ByVal locationid As String) As Boolean
+        Return locationid = BelsaVik.Library.LibConfig.LocationID
+    End Function
 End Module

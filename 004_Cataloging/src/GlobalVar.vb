@@ -1,7 +1,47 @@
 Module GlobalVar
     Public AuthorityTag() As String = {"100", "110", "111", "130", "600", "610", "611", "630", "648", "650", "651", "655", "700", "710", "711", "730", "800", "810", "811", "830"}
     Public FirstMarc As Boolean = True
+    ''' <summary>A search type not chosen yet (FrmFindUC before its first search).</summary>
+    Public Const NO_SETTING As BelsaVik.SearchFrom = CType(-1, BelsaVik.SearchFrom)
 End Module
+
+''' <summary>The formats the MARC editor exports a record to (UscMarcEditorMenu's export menu).</summary>
+Public Enum ExportFormat
+    MARC
+    MARCXML
+    MODS
+    OAI
+    RDF
+    SRW
+    DTD
+End Enum
+
+''' <summary>What the user chose in a record view (FrmViewRDA, FrmViewUC): nothing yet, a new record, or replace or merge the open one.</summary>
+Public Enum NewOrReplace
+    NoClicked
+    [New]
+    Replace
+    Merge
+End Enum
+
+''' <summary>
+''' Bib history actions (lib_bibhistory.catactid, named in lib_cataction) beyond the numbered ones
+''' the editor writes: items moved to or from the record.
+''' </summary>
+Public Enum BibHistoryProcess
+    ChangeItem = 9
+End Enum
+
+''' <summary>Item history actions (lib_itemhistory.catactid) as FrmItem numbers them: 5 add, 6 edit.</summary>
+Public Enum ItemMode
+    Add = 5
+    Edit = 6
+End Enum
+
+''' <summary>lib_template.templatetype of the bibliographic templates the MARC editor lists.</summary>
+Public Enum EnumTemplateType
+    MARC = BelsaVik.TemplateType.Bibliographic
+End Enum
 
 Public Class Constants
     ''' <summary>
