@@ -1,4 +1,4 @@
-Friend NotInheritable Class FrmFullBookCover
+Public NotInheritable Class FrmFullBookCover
 
     Private _url As String = ""
     Sub New(ByVal url As String)

@@ -46,7 +46,7 @@ Public Class UscBookCover
         Dim urlfile = dwnUrl + "/" & _bibno & "/" & _bibno & "-fc-t.gif"
 
         Dim ibw As New ImageOnBrowser
-        ibw.NavigateUrl(wbsCover, urlfile, Not _ViewOnly, "", Nothing)
+        ibw.NavigateUrl(wbsCover, urlfile, Not _ViewOnly, "", CType(Nothing, [Delegate]))
 
 
     End Sub
