@@ -10,4 +10,15 @@ Public Class ToolStripNoBorderRenderer
     ''' </summary>
     Protected Overrides Sub OnRenderToolStripBorder(ByVal e As ToolStripRenderEventArgs)
     End Sub
+
+    ''' <summary>
+    ''' A transparent toolbar shows its parent's colour (Mono's system renderer paints it black).
+    ''' </summary>
+    Protected Overrides Sub OnRenderToolStripBackground(ByVal e As ToolStripRenderEventArgs)
+        If e.ToolStrip.BackColor = Color.Transparent AndAlso e.ToolStrip.Parent IsNot Nothing Then
+            e.Graphics.Clear(e.ToolStrip.Parent.BackColor)
+        Else
+            MyBase.OnRenderToolStripBackground(e)
+        End If
+    End Sub
 End Class
