@@ -32,10 +32,13 @@ if ! sql -e "select 1" >/dev/null 2>&1; then
         </dev/null >/dev/null 2>&1 9>&- &)
     for _ in $(seq 60); do sql -e "select 1" >/dev/null 2>&1 && break; sleep 0.5; done
     sql -e "select 1" >/dev/null || { tail -20 "$dir/error.log" >&2; exit 1; }
-    # The account DbExecute logs in with: user dbalib, the password FrmLogin holds for a normal service.
+    # The account DbExecute logs in with: user dbalib, the password FrmLogin holds for a normal service,
+    # or the one that the index services' own DbExecute copies hold (IndexApp, IndexSolr, IndexZ39).
+    pw="mysql_native_password USING PASSWORD('<DB_PASSWORD>')"
+    for p in '<db-password>' 'YOUR_PASSWORD_2' '<password>'; do pw="$pw OR mysql_native_password USING PASSWORD('$p')"; done
     sql -e "DROP USER IF EXISTS ''@'localhost', ''@'$(hostname)';
-        CREATE USER IF NOT EXISTS 'dbalib'@'%' IDENTIFIED BY '<DB_PASSWORD>';
-        CREATE USER IF NOT EXISTS 'dbalib'@'localhost' IDENTIFIED BY '<DB_PASSWORD>';
+        CREATE USER IF NOT EXISTS 'dbalib'@'%' IDENTIFIED VIA $pw;
+        CREATE USER IF NOT EXISTS 'dbalib'@'localhost' IDENTIFIED VIA $pw;
         GRANT ALL ON \`wulibph4%\`.* TO 'dbalib'@'%';
         GRANT ALL ON \`wulibph4%\`.* TO 'dbalib'@'localhost';"
 fi
