@@ -6,7 +6,7 @@
 ''' BibIndicator, their indicator codes (lib_bibindicator);
 ''' Language, the languages of 008/35-37 (lib_language);
 ''' Country, the countries of 008/15-17 (lib_country);
-''' InitTemplate, the fields a new worksheet starts with (lib_initemplate);
+''' InitTemplate, the fields a new worksheet starts with, per material (lib_initemplate);
 ''' CodePosition, the fixed-field positions and their codes (lib_bibctrlpos, lib_bibctrlcode).
 ''' </summary>
 Public Class CatData
@@ -105,6 +105,17 @@ Public Class CatData
                 Me("Description") = value
             End Set
         End Property
+        ' The names other screens read the same columns by
+        Public ReadOnly Property Tag As String
+            Get
+                Return TagID
+            End Get
+        End Property
+        Public ReadOnly Property BIB_TAG As String
+            Get
+                Return TagID
+            End Get
+        End Property
     End Class
 
     Public Class BibSubfieldDataTable
@@ -153,6 +164,17 @@ Public Class CatData
             Set(value As String)
                 Me("Description") = value
             End Set
+        End Property
+        ' The names other screens read the same columns by
+        Public ReadOnly Property Tag As String
+            Get
+                Return TagID
+            End Get
+        End Property
+        Public ReadOnly Property BIB_TAG As String
+            Get
+                Return TagID
+            End Get
         End Property
     End Class
 
@@ -229,6 +251,16 @@ Public Class CatData
                 Return IndicatorCode
             End Get
         End Property
+        Public ReadOnly Property Position As Integer
+            Get
+                Return IndicatorNo
+            End Get
+        End Property
+        Public ReadOnly Property Symbol As String
+            Get
+                Return IndicatorCode
+            End Get
+        End Property
     End Class
 
     Public Class LanguageDataTable
@@ -269,6 +301,12 @@ Public Class CatData
             Set(value As String)
                 Me("LangNameEng") = value
             End Set
+        End Property
+        ' The name the offline worksheet reads the code by
+        Public ReadOnly Property Symbol As String
+            Get
+                Return LangCode
+            End Get
         End Property
     End Class
 
@@ -311,15 +349,21 @@ Public Class CatData
                 Me("CntyNameEng") = value
             End Set
         End Property
+        ' The name the offline worksheet reads the code by
+        Public ReadOnly Property Symbol As String
+            Get
+                Return CntyCode
+            End Get
+        End Property
     End Class
 
     Public Class InitTemplateDataTable
         Inherits TypedMarcTable(Of InitTemplateRow)
         Public Sub New()
-            MyBase.New("InitTemplate", "TagID", GetType(String), "Indicator1", GetType(String), "Indicator2", GetType(String), "Subfield", GetType(String), "Require", GetType(Boolean))
+            MyBase.New("InitTemplate", "TagID", GetType(String), "Indicator1", GetType(String), "Indicator2", GetType(String), "Subfield", GetType(String), "Require", GetType(Boolean), "MatType", GetType(Integer))
         End Sub
-        Public Function AddInitTemplateRow(tagID As String, indicator1 As String, indicator2 As String, subfield As String, require As Boolean) As InitTemplateRow
-            Return CType(Rows.Add(tagID, indicator1, indicator2, subfield, require), InitTemplateRow)
+        Public Function AddInitTemplateRow(tagID As String, indicator1 As String, indicator2 As String, subfield As String, require As Boolean, matType As Integer) As InitTemplateRow
+            Return CType(Rows.Add(tagID, indicator1, indicator2, subfield, require, matType), InitTemplateRow)
         End Function
     End Class
 
@@ -366,6 +410,15 @@ Public Class CatData
             End Get
             Set(value As Boolean)
                 Me("Require") = value
+            End Set
+        End Property
+        ''' <summary>The material (MatType) the template row belongs to.</summary>
+        Public Property MatType As Integer
+            Get
+                Return CInt(Me("MatType"))
+            End Get
+            Set(value As Integer)
+                Me("MatType") = value
             End Set
         End Property
     End Class
