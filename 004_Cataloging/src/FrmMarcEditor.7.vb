@@ -334,6 +334,31 @@ Partial Public Class FrmMarcEditor
         Return True
     End Function
 
+    ''' <summary>
+    ''' The save the editor's Save button runs in the Loading window (mnuEditor_MenuSaveRecord):
+    ''' every required tag of the template must hold data; the worksheet then becomes a record
+    ''' whose fixed fields are completed (updateCompleteData), which is written (saveBibRecord) and
+    ''' indexed (saveIndex). e.Result tells whether the record was saved.
+    ''' </summary>
+    Private Sub saveBibRecord(ByVal sender As Object, ByVal e As LoadingEventArgs)
+        e.Result = False
+        Dim errs As New List(Of String)
+        Dim filled As List(Of String) = (From r As DataGridViewRow In dgvWorkSheet.Rows Where CStr(r.Cells(ColData.Name).Value) <> "" Select CStr(r.Cells(ColTag.Name).Value)).ToList
+        Dim missing As List(Of String) = If(requireTags, New List(Of String)).Where(Function(t) Not filled.Contains(t)).ToList
+        If missing.Count > 0 Then
+            errs.Add(getMessage("ไม่พบข้อมูลในเขตข้อมูล {0}", String.Join(", ", missing)))
+        Else
+            Dim marcDict As Dictionary(Of String, List(Of String)) = MARCConverter.MARC2Dictionary(worksheet2Marc(txtLeader.Text, dgvWorkSheet, ColTag, ColInd1, ColInd2, ColData, ColAuth))
+            e.Window.Progress = 30
+            If updateCompleteData(marcDict, errs) AndAlso saveBibRecord(marcDict, errs) Then
+                e.Window.Progress = 70
+                e.Result = True
+                saveIndex(_BibID, errs)
+            End If
+        End If
+        If errs.Count > 0 Then MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", formID, 38, "1") & vbNewLine & String.Join(vbNewLine, errs), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+    End Sub
+
     Private Function saveIndex(ByVal targetBibID As String, ByRef errs As List(Of String)) As Boolean
         Dim ret As BooleanArgs = UpdateIndex(targetBibID)
         errs.AddRange(ret.Message.ToArray)
