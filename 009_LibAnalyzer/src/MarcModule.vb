@@ -33,6 +33,19 @@ End Class
 Public Class IsnFormat
     Property OriginalData As String
     Property NormalForm As String
+
+    ''' <summary>
+    ''' Two numbers are the same when their normal forms are: the duplicate check looks an ISBN or
+    ''' ISSN up in earlier records with List.Contains.
+    ''' </summary>
+    Public Overrides Function Equals(ByVal obj As Object) As Boolean
+        Dim other As IsnFormat = TryCast(obj, IsnFormat)
+        Return other IsNot Nothing AndAlso other.NormalForm = NormalForm
+    End Function
+
+    Public Overrides Function GetHashCode() As Integer
+        Return If(NormalForm, "").GetHashCode()
+    End Function
 End Class
 Public Class WordFormat
     Property OriginalData As String
