@@ -2,7 +2,6 @@ Imports BelsaVik
 Imports BelsaVik.Database
 
 Partial Public Class ACQ_RECORD
-    Public Property GETError As String
 
     Public Function DelectTypePolicy(ACQRECTYPEID As String) As Boolean
         Dim SQL As String = ""

@@ -2,32 +2,6 @@ Partial Public Class DlgImportFile
     Inherits BelsaVik._inheritForm
 
 
-    Private Property ModeSet As Integer
-    Private Property DtNew As DataTable
-    Private Property RowAll As Integer
-    Private Property RowCount As Integer
-    Private Property ModeProcess As String
-    Private Property ImportComplete As Boolean
-    Private Property GetDuplicate As String
-
-    Public Property SelectTypeID As String
-    Private Property CONTINUEFLAG As String
-    Private Property Neccessary As String
-    Private Property Duplicate As String
-    Private Property SetTypeID As String
-    Private Property TypeName As String
-    Private Property Precat As String
-
-
-    Public Property dbType As DataTable
-    Public Property SeleceSheet As String
-    Public Property loadlanguage As DataTable
-    Public Property LoadLocation As DataTable
-
-    Private Property Pre008 As String
-    Private Property GrobleID As String
-    Private Property GrobleName As String
-
     Private Sub DlgImportFile_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         dbType = acqRecord.GetTypePolicy()
         loadlanguage = acqRecord.GetLanguage()

@@ -375,21 +375,5 @@ Partial Public Class EDB
         End With
     End Function
 
-    ''' <summary>
-    ''' Checks that every comma-separated part parses as a decimal in invariant culture and throws
-    ''' ArgumentException otherwise. The text comes back unchanged, so "12,15" can go straight into
-    ''' an IN list. A null or empty value fails the check because its single empty part does not
-    ''' parse. The Float style accepts a sign, surrounding spaces, a decimal point and an exponent,
-    ''' but not thousands separators.
-    ''' </summary>
-    Private Shared Function NumericList(ByVal value As String) As String
-        For Each part As String In If(value, "").Split(","c)
-            Dim n As Decimal
-            If Not Decimal.TryParse(part, System.Globalization.NumberStyles.Float, System.Globalization.CultureInfo.InvariantCulture, n) Then
-                Throw New ArgumentException("Invalid numeric value: " & value)
-            End If
-        Next
-        Return value
-    End Function
 
 End Class

@@ -3,8 +3,6 @@ Imports System.Text.RegularExpressions
 Partial Public Class FrmShowDocument
     Inherits BelsaVik._inheritForm
 
-    Private subject As String
-    Private docto As String
 
     ''' <summary>
     ''' Builds the budget transaction report from docDT, one row per transaction, and shows it in

@@ -6,7 +6,6 @@ Imports BelsaVik
 Partial Public Class FrmShowDocument
     Inherits BelsaVik._inheritForm
 
-    Dim attach As Boolean
 
     ''' <summary>
     ''' Fills the approval-request letter in ReportViewer1 with one dtApprove row per source row. It

@@ -232,14 +232,6 @@ Partial Public Class Resource
         Return dt
     End Function
 
-    ''' <summary>
-    ''' Turns a numeric filter value into invariant-culture text before it is placed in the SQL,
-    ''' e.g. " 12 " becomes "12" and "1e2" becomes "100". Any text that is not a number throws
-    ''' FormatException, which reaches the Catch in QueryNOAcqItem.
-    ''' </summary>
-    Private Shared Function ToSqlNumber(ByVal value As String) As String
-        Return Decimal.Parse(value, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture).ToString(Globalization.CultureInfo.InvariantCulture)
-    End Function
 
 #End Region
 

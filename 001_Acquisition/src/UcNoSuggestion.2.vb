@@ -24,7 +24,6 @@ Partial Public Class UcNoSuggestion
     Private SGID As String = ""
     Private result As Integer = 0
     Private SGIDFlag As Integer = 0
-    Private currentKey = ""
     Private ModeSearch As Boolean = False
     Private objBook As New UserControl
     Private objComputer As New UserControl

@@ -93,7 +93,7 @@ Imports System.Windows
     Private rowCount2 As Integer
     Private pageNo2 As Integer
 
-    Private currentKey As String
+    Private currentKey As String = ""
 
 
 End Class
