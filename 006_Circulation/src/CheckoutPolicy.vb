@@ -171,7 +171,7 @@ Public Class CheckoutPolicy
                     maxoccupied = 0
                     If ShowMsgBox Then
                         MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", _
-                                                      "03", FormID, "1", "4") + vbNewLine + MessageLanguage.getMessage(Me.GetType(), "ไม่พบจำนวนให้ยืมสูงสุดตามการจัดกลุ่มให้ยืม" + vbNewLine + "สาขา {0}" + vbNewLine + "ประเภททรัพยากร {1}" + vbNewLine + "ประเภทสมาชิก {2}", Circulation.CirUtil.GetLocationName(Library.LibConfig.LocationID), getItemClassName(itemclassid), getPatrontypeName(pttypeid)), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                                                      "03", FormID, "1", "4") + vbNewLine + MessageLanguage.getMessage(Me.GetType(), "ไม่พบจำนวนให้ยืมสูงสุดตามการจัดกลุ่มให้ยืม" + vbNewLine + "สาขา {0}" + vbNewLine + "ประเภททรัพยากร {1}" + vbNewLine + "ประเภทสมาชิก {2}", Global.Circulation.CirUtil.GetLocationName(Library.LibConfig.LocationID), getItemClassName(itemclassid), getPatrontypeName(pttypeid)), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     End If
 
                 ElseIf result.Rows.Count > 0 Then
@@ -266,7 +266,7 @@ Public Class CheckoutPolicy
                 End If
             ElseIf result.Rows.Count = 0 Then
                 If ShowMsgBox Then
-                    MessageBox.Show(MessageLanguage.getMessage(Me.GetType(), "ไม่พบกฎการยืม สำหรับประเภทสมาชิก {0}" + vbNewLine + "สาขา {1}" + vbNewLine + "ประเภททรัพยากร {2}", getPatrontypeName(pttypeid), Circulation.CirUtil.GetLocationName(itemlocationid), getItemClassName(itemclassid)), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    MessageBox.Show(MessageLanguage.getMessage(Me.GetType(), "ไม่พบกฎการยืม สำหรับประเภทสมาชิก {0}" + vbNewLine + "สาขา {1}" + vbNewLine + "ประเภททรัพยากร {2}", getPatrontypeName(pttypeid), Global.Circulation.CirUtil.GetLocationName(itemlocationid), getItemClassName(itemclassid)), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 End If
             ElseIf result.Rows.Count > 0 Then
 
@@ -321,7 +321,7 @@ Public Class CheckoutPolicy
                 End If
             ElseIf result.Rows.Count = 0 Then
                 If ShowMsgBox Then
-                    MessageBox.Show(MessageLanguage.getMessage(Me.GetType(), "ไม่พบกฎการยืม สำหรับประเภทสมาชิก {0}" + vbNewLine + "สาขา {1}" + vbNewLine + "ประเภททรัพยากร {2}", getPatrontypeName(pttypeid), Circulation.CirUtil.GetLocationName(itemlocationid), getItemClassName(itemclassid)), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    MessageBox.Show(MessageLanguage.getMessage(Me.GetType(), "ไม่พบกฎการยืม สำหรับประเภทสมาชิก {0}" + vbNewLine + "สาขา {1}" + vbNewLine + "ประเภททรัพยากร {2}", getPatrontypeName(pttypeid), Global.Circulation.CirUtil.GetLocationName(itemlocationid), getItemClassName(itemclassid)), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 End If
             ElseIf result.Rows.Count > 0 Then
 

@@ -1096,7 +1096,7 @@ Public Class Fine
             ' payment rows stay committed and the method returns False.
             If result = True Then
                 If paydeposit Then
-                    Dim deposit As New Circulation.CirDeposit(currentpay.userid)
+                    Dim deposit As New Global.Circulation.CirDeposit(currentpay.userid)
                     result = deposit.PayFines(currentpay.realPay, currentpay.finid)
                 End If
             End If
@@ -1207,7 +1207,7 @@ Public Class Fine
                     cmd.ExecuteNonQuery()
                 End If
                 If paydeposit Then
-                    Dim deposit As New Circulation.CirDeposit(currentpay.userid)
+                    Dim deposit As New Global.Circulation.CirDeposit(currentpay.userid)
                     result = deposit.PayFines(currentpay.realPay, ufintransacid)
                 End If
                 cm.Commit()

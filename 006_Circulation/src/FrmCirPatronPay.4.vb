@@ -113,8 +113,8 @@ Partial Public Class FrmCirPatronPay
                             MessageBox.Show("ทำรายการไม่สำเร็จ โปรดทำรายการใหม่อีกครั้ง")
                             Exit Sub
                         End If
-                        Dim objFine As New Circulation.Fine(CInt(drItem.Item("Finid").ToString))
-                        AddFine = objFine.Pay(sInvoiceid, Circulation.Fine.eTransactype.Reduce, _reduce, cboPaymenttype.SelectedValue.ToString, txtrefdoc.Text.Trim, _note)
+                        Dim objFine As New Global.Circulation.Fine(CInt(drItem.Item("Finid").ToString))
+                        AddFine = objFine.Pay(sInvoiceid, Global.Circulation.Fine.eTransactype.Reduce, _reduce, cboPaymenttype.SelectedValue.ToString, txtrefdoc.Text.Trim, _note)
 
                         If AddFine = True Then
                             If cboPaymenttype.SelectedValue.ToString = "2" Then
@@ -160,8 +160,8 @@ Partial Public Class FrmCirPatronPay
                                 MessageBox.Show("ทำรายการไม่สำเร็จ โปรดทำรายการใหม่อีกครั้ง")
                                 Exit Sub
                             End If
-                            Dim objFine As New Circulation.Fine(CInt(dr.Item("Finid").ToString))
-                            AddFine = objFine.Pay(sInvoiceid, Circulation.Fine.eTransactype.Reduce, CDbl(dr.Item("reduce")), cboPaymenttype.SelectedValue.ToString, txtrefdoc.Text.Trim, _note)
+                            Dim objFine As New Global.Circulation.Fine(CInt(dr.Item("Finid").ToString))
+                            AddFine = objFine.Pay(sInvoiceid, Global.Circulation.Fine.eTransactype.Reduce, CDbl(dr.Item("reduce")), cboPaymenttype.SelectedValue.ToString, txtrefdoc.Text.Trim, _note)
 
                             If AddFine = True Then
                                 If cboPaymenttype.SelectedValue.ToString = "2" Then
@@ -309,8 +309,8 @@ Partial Public Class FrmCirPatronPay
                                     End If
                                 End If
 
-                                Dim objFine As New Circulation.Fine(CInt(dr.Item("Finid").ToString))
-                                AddFine = objFine.Pay(sInvoiceid, Circulation.Fine.eTransactype.Reduce, _reduce, cboPaymenttype.SelectedValue.ToString, txtrefdoc.Text.Trim, _note)
+                                Dim objFine As New Global.Circulation.Fine(CInt(dr.Item("Finid").ToString))
+                                AddFine = objFine.Pay(sInvoiceid, Global.Circulation.Fine.eTransactype.Reduce, _reduce, cboPaymenttype.SelectedValue.ToString, txtrefdoc.Text.Trim, _note)
 
                                 If AddFine = True Then
                                     If cboPaymenttype.SelectedValue.ToString = "2" Then
@@ -421,8 +421,8 @@ Partial Public Class FrmCirPatronPay
                 Dim AddFine As Boolean = True
                 If rbtItemPay.Checked Then
                     For Each kvp As KeyValuePair(Of String, String) In tbl
-                        Dim objFine As New Circulation.Fine(CInt(kvp.Key))
-                        AddFine = objFine.Pay(sInvoiceid, Circulation.Fine.eTransactype.Except, CDbl(kvp.Value), cboPaymenttype.SelectedValue.ToString, txtrefdoc.Text.Trim, _note)
+                        Dim objFine As New Global.Circulation.Fine(CInt(kvp.Key))
+                        AddFine = objFine.Pay(sInvoiceid, Global.Circulation.Fine.eTransactype.Except, CDbl(kvp.Value), cboPaymenttype.SelectedValue.ToString, txtrefdoc.Text.Trim, _note)
                     Next
                 Else
                 End If

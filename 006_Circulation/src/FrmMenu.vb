@@ -59,9 +59,9 @@ Public Class FrmMenu
     ''' the same handler as a left click.
     ''' </summary>
     Public Sub MenuClick(ByVal treeNode As System.Windows.Forms.TreeNode) Implements BelsaVik.ItfMenu.MenuClick
-        If Circulation.isInitialCir = False Then
-            Circulation.InitialCirModule()
-            Circulation.isInitialCir = True
+        If Global.Circulation.isInitialCir = False Then
+            Global.Circulation.InitialCirModule()
+            Global.Circulation.isInitialCir = True
         End If
 
         ' sender is Nothing here, so the handler must not rely on sender. Clicks 1 and position

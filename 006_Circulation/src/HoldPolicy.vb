@@ -78,11 +78,11 @@ Public Class HoldPolicy
             Dim getRow As New BelsaVik.Database.DbExecute
             ch = getRow.GetResult(strSQLt, param)
             If getRow.GetError <> "" Then
-                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Circulation.HoldPolicy.FormID, "1", "1") + vbCrLf + getRow.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Global.Circulation.HoldPolicy.FormID, "1", "1") + vbCrLf + getRow.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Return 0
             End If
         Catch ex As Exception
-            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Circulation.HoldPolicy.FormID, "1", "2") + " " + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Global.Circulation.HoldPolicy.FormID, "1", "2") + " " + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return 0
         End Try
         ' This line is outside the Try, so a result that CInt cannot convert throws to the caller
@@ -105,11 +105,11 @@ Public Class HoldPolicy
             Dim getRow As New BelsaVik.Database.DbExecute
             ch = getRow.GetResult(strSQL, param)
             If getRow.GetError <> "" Then
-                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Circulation.HoldPolicy.FormID, "2", "1") + vbCrLf + getRow.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Global.Circulation.HoldPolicy.FormID, "2", "1") + vbCrLf + getRow.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Return 0
             End If
         Catch ex As Exception
-            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Circulation.HoldPolicy.FormID, "2", "2") + " " + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Global.Circulation.HoldPolicy.FormID, "2", "2") + " " + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return 0
         End Try
         Return CInt(If(ch = "", "0", (ch)))
@@ -148,17 +148,17 @@ Public Class HoldPolicy
             dt = getRow.GetRows(strSQL, param)
             If dt Is Nothing Then
                 If getRow.GetError <> "" Then
-                    MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Circulation.HoldPolicy.FormID, 3, "1") + vbCrLf + getRow.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Global.Circulation.HoldPolicy.FormID, 3, "1") + vbCrLf + getRow.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Return False
                 End If
             ElseIf dt.Rows.Count = 0 Then
-                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Circulation.HoldPolicy.FormID, 3, "2") + BelsaVik.MessageLanguage.getMessage(Me.GetType(), " ไม่พบกฎการยืมคืน"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Global.Circulation.HoldPolicy.FormID, 3, "2") + BelsaVik.MessageLanguage.getMessage(Me.GetType(), " ไม่พบกฎการยืมคืน"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             ElseIf dt.Rows.Count > 0 Then
                 maxhold = CInt(If(dt.Rows(0)("MAXHOLD").ToString = "", "0", dt.Rows(0)("MAXHOLD")))
                 maxrepeatItemhold = CInt(If(dt.Rows(0)("maxrepeatitemhold").ToString = "", "0", dt.Rows(0)("maxrepeatitemhold")))
             End If
         Catch ex As Exception
-            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Circulation.HoldPolicy.FormID, 3, "3") + " " + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Global.Circulation.HoldPolicy.FormID, 3, "3") + " " + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return False
         End Try
 
@@ -178,16 +178,16 @@ Public Class HoldPolicy
             dt = getRow.GetRows(strSQL, param)
             If dt Is Nothing Then
                 If getRow.GetError <> "" Then
-                    MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Circulation.HoldPolicy.FormID, 3, "1") + vbCrLf + getRow.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Global.Circulation.HoldPolicy.FormID, 3, "1") + vbCrLf + getRow.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Return False
                 End If
             ElseIf dt.Rows.Count = 0 Then
-                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Circulation.HoldPolicy.FormID, 3, "2") + BelsaVik.MessageLanguage.getMessage(Me.GetType(), " ไม่พบกฎการยืมคืน"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Global.Circulation.HoldPolicy.FormID, 3, "2") + BelsaVik.MessageLanguage.getMessage(Me.GetType(), " ไม่พบกฎการยืมคืน"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             ElseIf dt.Rows.Count > 0 Then
                 cirperiod = CInt(If(dt.Rows(0)("CIRPERIOD").ToString = "", "0", dt.Rows(0)("CIRPERIOD")))
             End If
         Catch ex As Exception
-            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Circulation.HoldPolicy.FormID, 3, "3") + " " + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Global.Circulation.HoldPolicy.FormID, 3, "3") + " " + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return False
         End Try
 
@@ -207,17 +207,17 @@ Public Class HoldPolicy
 
             If dt1 Is Nothing Then
                 If getRow.GetError <> "" Then
-                    MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Circulation.HoldPolicy.FormID, 3, "4") + vbCrLf + getRow.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Global.Circulation.HoldPolicy.FormID, 3, "4") + vbCrLf + getRow.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Return False
                 End If
             ElseIf dt1.Rows.Count = 0 Then
-                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Circulation.HoldPolicy.FormID, 3, "5") + BelsaVik.MessageLanguage.getMessage(Me.GetType(), " ไม่พบกฎการยืมคืน"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Global.Circulation.HoldPolicy.FormID, 3, "5") + BelsaVik.MessageLanguage.getMessage(Me.GetType(), " ไม่พบกฎการยืมคืน"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             ElseIf dt1.Rows.Count > 0 Then
                 holdday = CInt(If(dt1.Rows(0)("HOLDDAY").ToString = "", "0", dt1.Rows(0)("HOLDDAY")))
                 requestday = CInt(If(dt1.Rows(0)("REQUESTDAY").ToString = "", "0", dt1.Rows(0)("REQUESTDAY")))
             End If
         Catch ex As Exception
-            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Circulation.HoldPolicy.FormID, 3, "6") + " " + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Global.Circulation.HoldPolicy.FormID, 3, "6") + " " + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return False
         End Try
         Try
@@ -232,16 +232,16 @@ Public Class HoldPolicy
             dt1 = getRow.GetRows(strSQL, param)
             If dt1 Is Nothing Then
                 If getRow.GetError <> "" Then
-                    MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Circulation.HoldPolicy.FormID, 3, "4") + vbCrLf + getRow.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Global.Circulation.HoldPolicy.FormID, 3, "4") + vbCrLf + getRow.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Return False
                 End If
             ElseIf dt1.Rows.Count = 0 Then
-                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Circulation.HoldPolicy.FormID, 3, "5") + BelsaVik.MessageLanguage.getMessage(Me.GetType(), " ไม่พบกฎการยืมคืน"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Global.Circulation.HoldPolicy.FormID, 3, "5") + BelsaVik.MessageLanguage.getMessage(Me.GetType(), " ไม่พบกฎการยืมคืน"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             ElseIf dt1.Rows.Count > 0 Then
                 maxbibhold = CInt(If(dt1.Rows(0)("MAXBIBHOLD").ToString = "", "0", dt1.Rows(0)("MAXBIBHOLD")))
             End If
         Catch ex As Exception
-            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Circulation.HoldPolicy.FormID, 3, "6") + " " + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Global.Circulation.HoldPolicy.FormID, 3, "6") + " " + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return False
         End Try
         Try
@@ -254,17 +254,17 @@ Public Class HoldPolicy
             dt2 = getRow.GetRows(strSQL, param)
             If dt2 Is Nothing Then
                 If getRow.GetError <> "" Then
-                    MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Circulation.HoldPolicy.FormID, 3, "7") + vbCrLf + getRow.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Global.Circulation.HoldPolicy.FormID, 3, "7") + vbCrLf + getRow.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Return False
                 End If
             ElseIf dt2.Rows.Count = 0 Then
-                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Circulation.HoldPolicy.FormID, 3, "8") + BelsaVik.MessageLanguage.getMessage(Me.GetType(), " ไม่พบกฎการยืมคืน"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Global.Circulation.HoldPolicy.FormID, 3, "8") + BelsaVik.MessageLanguage.getMessage(Me.GetType(), " ไม่พบกฎการยืมคืน"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             ElseIf dt2.Rows.Count > 0 Then
                 ' nvl already makes this non-null, so no empty-string guard is used here.
                 holdflag = CInt(dt2.Rows(0)("HOLDFLAG").ToString)
             End If
         Catch ex As Exception
-            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Circulation.HoldPolicy.FormID, 3, "9") + " " + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", Global.Circulation.HoldPolicy.FormID, 3, "9") + " " + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return False
         End Try
 
