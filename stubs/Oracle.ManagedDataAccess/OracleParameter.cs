@@ -226,6 +226,8 @@ namespace Oracle.ManagedDataAccess.Client
 
         public OracleParameter Add(string name, OracleDbType dbType, int size, string srcColumn) => Add(new OracleParameter(name, dbType, size, srcColumn));
 
+        public OracleParameter Add(string name, OracleDbType dbType, int size, object val, ParameterDirection dir) => Add(new OracleParameter(name, dbType, size, val, dir));
+
         public override void AddRange(Array values)
         {
             foreach (object o in values) Add(o);
