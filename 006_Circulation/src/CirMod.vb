@@ -37,6 +37,24 @@ Public Module CirMod
     ''' <summary>lib_cirreturntype id written as checkouttype/returntype of desk loans and returns.</summary>
     Public CirculationType As Integer = 1
 
+    ''' <summary>ItfPatronSearch.sSearchType of Patron's search: a patron or an officer.</summary>
+    Public Enum enumSearchType
+        stUser = 0
+        stOfficer = 1
+    End Enum
+    ''' <summary>Blocks (lib_ptblock.blockid, as CirPatron.eBlockType numbers them) a payment lifts.</summary>
+    Public Enum BlockType
+        OverDue = 2
+        Rfine = 3
+        lost = 4
+    End Enum
+    ''' <summary>CirPatron.BlockOverride: whether an officer may lend over a hard block.</summary>
+    Public Enum BlockOverrideType
+        Deny = 0
+        allow = 1
+    End Enum
+    ''' <summary>The VB6 key codes the digit-only key filters let through.</summary>
+    Public Const vbKeyBack As Integer = 8, vbKeyReturn As Integer = 13, vbKeyDelete As Integer = 46
     Public Enum ePrinttype
         noprint = 0
         A4 = 1

@@ -98,9 +98,9 @@ Public Class CirUtil
     End Function
     ''' <summary>
     ''' Reads the server time once and splits it at the space into a yyyyMMdd part and an HHmmss
-    ''' part. Todate and Totime keep those raw strings.
+    ''' part. Todate and Totime keep those raw strings; dateserver is returned.
     ''' </summary>
-    Public Shared Sub TimeServer()
+    Public Shared Function TimeServer() As Date
         Dim timestr() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" ")
 
         ' Oracle's hh24 gives a 24-hour hour, which is why the .NET pattern uses HH.
@@ -110,7 +110,8 @@ Public Class CirUtil
         CirMod.dayofweek = CirMod.dateserver.DayOfWeek
         CirMod.Todate = timestr(0)
         CirMod.Totime = timestr(1)
-    End Sub
+        Return CirMod.dateserver
+    End Function
     ''' <summary>
     ''' Keeps one row per patron and action type, stamped with the server date and time and the
     ''' current officer.

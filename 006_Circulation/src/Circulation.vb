@@ -630,7 +630,7 @@ Public Class Circulation
             End If
         Else
             ' Daily loans are compared in whole days between the due date and CirMod.dateserver.
-            Dim dayDiff As Long = DateDiff(Microsoft.VisualBasic.DateInterval.Day, Dates.DateTime.to_ShortDate(cirinfo.Duedate), CirMod.dateserver)
+            Dim dayDiff As Long = DateDiff(Microsoft.VisualBasic.DateInterval.Day, CDate(Dates.DateTime.to_ShortDate(cirinfo.Duedate)), CirMod.dateserver)
             If dayDiff > 0 Then 'if duedate is over
                 MessageBox.Show(MessageLanguage.getMessage(Me.GetType,
                                                      "ทรัพยากรบาร์โค้ด {0}" & vbCrLf & "ไม่อนุญาตให้แก้ไขกำหนดส่ง เพราะเกินกำหนดส่งแล้ว", barcode),
@@ -648,7 +648,7 @@ Public Class Circulation
                 Return False
             End If
             ' Same-day edits of a daily loan are refused, whatever the time part of newduedate.
-            Dim difftodate As Long = DateDiff(DateInterval.Day, Dates.DateTime.to_ShortDate(cirinfo.Duedate), newduedate)
+            Dim difftodate As Long = DateDiff(DateInterval.Day, CDate(Dates.DateTime.to_ShortDate(cirinfo.Duedate)), newduedate)
             If difftodate = 0 Then 'if new duedate equals current duedate
                 MessageBox.Show(MessageLanguage.getMessage(Me.GetType,
                                                      "ทรัพยากรบาร์โค้ด {0} วันกำหนดใหม่เท่ากับวันกำหนดส่งเดิม โปรดระบุกำหนดส่งใหม่", barcode),
@@ -837,7 +837,7 @@ Public Class Circulation
 
 
         If strCompnayBack <> "" Then
-            Dim msgclass As String = CirMod.getItemclassOfItem(strCompnayBack)
+            Dim msgclass As String = CirItem.getitemclassname(strCompnayBack)
             MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "ทรัพยากรนี้มี {0} ประกอบ", msgclass),
                                         "", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If

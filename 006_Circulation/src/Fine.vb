@@ -27,6 +27,8 @@ Public Class Fine
         CancelPay
         OtherPay
         CancelFine
+        ReduceForgive = Reduce
+        NoPay = Except
     End Enum
 
     ''' <summary>
@@ -195,7 +197,7 @@ Public Class Fine
             If objCheckout.DueTime <> "" Then
                 timeReturn = objCheckout.DueTime
             Else
-                Dim locationPolicy As LocationPolicy.sLocationOpenHour = LocationPolicy.getLocationPolicy(Library.LibConfig.LocationID, dayofweek)
+                Dim locationPolicy As LocationPolicy.sLocationOpenHour = Global.Circulation.LocationPolicy.getLocationPolicy(Library.LibConfig.LocationID, dayofweek)
                 If item.Reservebook Then
                     If locationPolicy.TimeReserveCloseCheckIn <> "" Then
                         timeReturn = BelsaVik.Dates.DateTime.to_LongTime(locationPolicy.TimeReserveCloseCheckIn)

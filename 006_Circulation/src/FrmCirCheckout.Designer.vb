@@ -1,5 +1,21 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class FrmCirCheckout
     Inherits BelsaVik._inheritForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -2837,5 +2853,88 @@ Partial Class FrmCirCheckout
         Me.ResumeLayout(False)
 
     End Sub
+
+    Friend WithEvents SplitContainer3 As System.Windows.Forms.SplitContainer
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents TableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txtrefdoc As System.Windows.Forms.TextBox
+    Friend WithEvents cboPaymenttype As System.Windows.Forms.ComboBox
+    Friend WithEvents FlowLayoutPanel1 As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents dgvlostrFine As System.Windows.Forms.DataGridView
+    Friend WithEvents Panel15 As System.Windows.Forms.Panel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents Panel11 As System.Windows.Forms.Panel
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Panel12 As System.Windows.Forms.Panel
+    Friend WithEvents SplitContainer2 As System.Windows.Forms.SplitContainer
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents Panel13 As System.Windows.Forms.Panel
+    Friend WithEvents colDailyBorrowchk As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn81 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colDailyBorrowItemid As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn83 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn84 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn85 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn86 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn87 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn88 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colnote As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents Panel14 As System.Windows.Forms.Panel
+    Friend WithEvents DataGridViewCheckBoxColumn2 As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn89 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colDailyreturnItemid As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn91 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn92 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn93 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn94 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn95 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn96 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colreturndate As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colitemfine As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colreturnnote As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colBorrowCheck As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents ColBorrowno As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColBorrowItemID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColBorrowBarcode As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColBorrowCallNo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColBorrowTitle As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColBorrowItemclass As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents ColSoftBlockCheck As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents ColSoftBlockno As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColSoftBlockBlocktype As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColSoftBlockItemid As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColSoftBlockBarcode As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColSoftBlockTitle As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColSoftBlockItemClass As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColSoftBlockCheckoutdate As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColSoftBlockDuedate As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents ColHardBlockCheck As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents ColHardBlockno As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColHardBlockBlocktype As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColHardBlockItemID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColHardBlockBarcode As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColHardBlockTitle As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColHardBlockItemClass As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColHardBlockCheckoutdate As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColHardBlockduedate As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColHistoryCallno As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColHistoryTitle As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColHistoryitemclass As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColHistoryCheckoutdate As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColHistoryduedate As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColHistoryreturndate As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColHistoryItemfine As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColHistoryPatronnameBor As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColHistoryPatronnameReturn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColHistoryCirid As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColHistoryFinid As System.Windows.Forms.DataGridViewTextBoxColumn
 
 End Class

@@ -32,6 +32,9 @@ Partial Public Class FrmCirReturn
     Dim Patronid As String
     Dim pageCount As Integer
     Dim pageNo As Integer
+    Dim pageRow As Integer
+    Dim rowCount As Integer
+    Dim dtHistory As DataTable
     Private profile As UscViewPatron
 
     Public Sub ShowUscViewPatron(ByVal patronid As String)

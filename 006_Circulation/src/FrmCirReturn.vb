@@ -342,4 +342,9 @@ Partial Public Class FrmCirReturn
                    BelsaVik.PopupPanel.PopupDirection.LeftRight)
     End Sub
 
+    ''' <summary>The popup's edit button opens the Patron module's member screen for the row's patron.</summary>
+    Private Sub EventClicked(ByVal oper As UscViewPatron.DoEvent)
+        If oper = UscViewPatron.DoEvent.EditMember Then CirItfPatron.LoadFrmPTMember(dgvReplayReturn.CurrentRow.Cells("ColReplayreturnpatronid").Value.ToString)
+    End Sub
+
 End Class

@@ -15,6 +15,8 @@ Public Class UscPatron
     Private WithEvents popup As PopupPanel
 
     Private ptr As CirPatron
+    ' The photo folder and account (lib_picparameter 2, as the Patron module keeps the photos).
+    Private picPath, picUser, picPass As String
 
     ''' <summary>
     ''' Setting this does not refresh the display.
@@ -120,6 +122,7 @@ Public Class UscPatron
                 If ptr.PicPath <> "" Then
                     ' RunWorkerAsync throws if a previous picture load is still running. The Catch
                     ' below then reports 03.51.1.1.
+                    PicParameter.loadFtpPath("2", True, picPath, picUser, picPass)
                     bgwMember.RunWorkerAsync(picPath & "/" & ptr.PicPath)
                 Else
                     pbPatron.Image = My.Resources.User
