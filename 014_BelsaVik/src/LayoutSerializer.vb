@@ -68,6 +68,10 @@ Public Class LayoutSerializer
         DontCreateExistingControls
         ' Adds only the controls whose name already exists in the container
         OnlyCreateExistingControls
+        ' A stored template over a panel that already holds its default controls
+        UserDefault = DontCreateExistingControls
+        ' A stored template drawn on an empty panel
+        Preview = CreateAllControls
     End Enum
 
     Public Shared Sub LoadLayout(ByVal instance As Control, ByVal input As String, ByVal Mode As LoadMode)
