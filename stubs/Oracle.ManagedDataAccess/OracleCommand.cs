@@ -1,6 +1,7 @@
 // Stand-in for ODP.NET's OracleCommand: binds by position (the default) or by name (BindByName),
 // joins the connection's open transaction as ODP.NET does, and runs the translated SQL through
-// MySqlConnector. Stored procedures run as CALL, with out-parameters read back.
+// MySqlConnector. Stored procedures run as CALL, with out-parameters read back; the binds of a
+// RETURNING ... INTO are read back from the row the statement returns.
 using System;
 using System.Collections.Generic;
 using System.Data;
@@ -64,7 +65,7 @@ namespace Oracle.ManagedDataAccess.Client
         protected override DbParameter CreateDbParameter() => new OracleParameter();
         public new OracleParameter CreateParameter() => new OracleParameter();
 
-        /// <summary>Out-parameters to read back after the command, with the server name of each.</summary>
+        /// <summary>Out-parameters to read back after the command, in the order of the row that holds them.</summary>
         private readonly List<KeyValuePair<OracleParameter, string>> _outs = new List<KeyValuePair<OracleParameter, string>>();
 
         private MySqlCommand Build()
@@ -105,7 +106,8 @@ namespace Oracle.ManagedDataAccess.Client
             }
 
             var names = new List<string>();
-            cmd.CommandText = SqlTranslator.ReplaceBinds(_commandText, names);
+            var intos = new List<int>();
+            cmd.CommandText = SqlTranslator.Translate(_commandText, names, intos);
             var positional = _parameters.Items.ToList();
             for (int i = 0; i < names.Count; i++)
             {
@@ -120,22 +122,26 @@ namespace Oracle.ManagedDataAccess.Client
                     p = i < positional.Count ? positional[i] : null;
                 }
                 if (p == null) throw new OracleException(1008, "ORA-01008: not all variables bound", null);
-                cmd.Parameters.AddWithValue("@p" + i, p.ToServerValue());
+                if (intos.Contains(i)) _outs.Add(new KeyValuePair<OracleParameter, string>(p, names[i]));
+                else cmd.Parameters.AddWithValue("@p" + i, p.ToServerValue());
             }
             return cmd;
         }
 
-        private void ReadOuts(MySqlDataReader r)
+        /// <summary>Sets the out-parameters from the row that holds them; returns the rows read.</summary>
+        private int ReadOuts(MySqlDataReader r)
         {
-            if (_outs.Count == 0) return;
+            int rows = 0;
             do
             {
-                if (r.FieldCount == _outs.Count && r.Read())
+                while (r.FieldCount == _outs.Count && r.Read())
                 {
+                    rows++;
                     for (int i = 0; i < _outs.Count; i++)
                         _outs[i].Key.Value = OracleDataReader.Convert(r.GetValue(i));
                 }
             } while (r.NextResult());
+            return rows;
         }
 
         public override int ExecuteNonQuery()
@@ -147,8 +153,8 @@ namespace Oracle.ManagedDataAccess.Client
                     if (_outs.Count == 0) return cmd.ExecuteNonQuery();
                     using (var r = cmd.ExecuteReader())
                     {
-                        ReadOuts(r);
-                        return r.RecordsAffected;
+                        int rows = ReadOuts(r);
+                        return CommandType == CommandType.StoredProcedure ? r.RecordsAffected : rows;
                     }
                 }
             }
@@ -163,7 +169,14 @@ namespace Oracle.ManagedDataAccess.Client
             try
             {
                 using (var cmd = Build())
-                    return OracleDataReader.Convert(cmd.ExecuteScalar());
+                {
+                    if (_outs.Count == 0) return OracleDataReader.Convert(cmd.ExecuteScalar());
+                    // As in ODP.NET, a call or a RETURNING ... INTO hands its values back only through
+                    // the out-parameters.
+                    using (var r = cmd.ExecuteReader())
+                        ReadOuts(r);
+                    return null;
+                }
             }
             catch (MySqlException ex)
             {

@@ -42,6 +42,8 @@ namespace Oracle.ManagedDataAccess.Client
             b.Password = Part(oracle, @"Password\s*=\s*([^;]*)") ?? "";
             b.CharacterSet = "utf8mb4";
             b.AllowUserVariables = true;
+            // The server runs with NO_BACKSLASH_ESCAPES, so a backslash in a value stays as Oracle keeps it.
+            b.NoBackslashEscapes = true;
             b.ConvertZeroDateTime = true;
             b.TreatTinyAsBoolean = false;
             b.GuidFormat = MySqlGuidFormat.None;

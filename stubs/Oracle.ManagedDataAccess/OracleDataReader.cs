@@ -1,5 +1,6 @@
 // Stand-in for ODP.NET's OracleDataReader over a MySqlConnector reader. Oracle hands every NUMBER
-// back as Decimal, so integer and decimal columns arrive as Decimal here too.
+// back as Decimal, so integer, decimal and floating columns (NUMBER is DOUBLE in MariaDB's Oracle
+// mode) arrive as Decimal here too.
 using System;
 using System.Collections;
 using System.Data;
@@ -31,14 +32,21 @@ namespace Oracle.ManagedDataAccess.Client
                 case uint v: return (decimal)v;
                 case long v: return (decimal)v;
                 case ulong v: return (decimal)v;
+                case double v when !double.IsNaN(v) && !double.IsInfinity(v): return Normalize((decimal)v);
+                case float v when !float.IsNaN(v) && !float.IsInfinity(v): return Normalize((decimal)v);
+                case decimal v: return Normalize(v);
                 case null: return DBNull.Value;
                 default: return value;
             }
         }
 
+        /// <summary>Drops trailing zeros of the scale, as Oracle's NUMBER gives 12.5 for 12.50.</summary>
+        private static decimal Normalize(decimal v) => v / 1.000000000000000000000000000000000m;
+
         private static Type MapType(Type t)
         {
-            if (t == typeof(sbyte) || t == typeof(byte) || t == typeof(short) || t == typeof(ushort) ||
+            if (t == typeof(double) || t == typeof(float) ||
+                t == typeof(sbyte) || t == typeof(byte) || t == typeof(short) || t == typeof(ushort) ||
                 t == typeof(int) || t == typeof(uint) || t == typeof(long) || t == typeof(ulong))
                 return typeof(decimal);
             return t;

@@ -74,7 +74,7 @@ namespace Oracle.ManagedDataAccess.Client
                 {
                     case OracleDbType.Int16: return DbType.Int16;
                     case OracleDbType.Int32: return DbType.Int32;
-                    case OracleDbType.Int64: case OracleDbType.Long: return DbType.Int64;
+                    case OracleDbType.Int64: return DbType.Int64;
                     case OracleDbType.Decimal: return DbType.Decimal;
                     case OracleDbType.Double: case OracleDbType.BinaryDouble: return DbType.Double;
                     case OracleDbType.Single: case OracleDbType.BinaryFloat: return DbType.Single;
@@ -160,7 +160,7 @@ namespace Oracle.ManagedDataAccess.Client
                 var inv = CultureInfo.InvariantCulture;
                 switch (_oracleDbType)
                 {
-                    case OracleDbType.Int16: case OracleDbType.Int32: case OracleDbType.Int64: case OracleDbType.Long:
+                    case OracleDbType.Int16: case OracleDbType.Int32: case OracleDbType.Int64:
                     case OracleDbType.Decimal:
                         return decimal.Parse(s.Trim(), NumberStyles.Float, inv);
                     case OracleDbType.Double: case OracleDbType.BinaryDouble: case OracleDbType.Single: case OracleDbType.BinaryFloat:

@@ -1,13 +1,197 @@
 // Part of the ODP.NET stand-in: turns the Oracle SQL the program sends into SQL that MariaDB in
-// sql_mode=ORACLE runs. Bind placeholders (:name or :1) become MySqlConnector parameters; the
-// forms MariaDB can't parse are rewritten here.
+// sql_mode=ORACLE runs. Bind placeholders (:name or :1) become MySqlConnector parameters @pN; the
+// forms MariaDB can't parse are rewritten here (RETURNING ... INTO, MERGE INTO ... USING dual,
+// INSERT ALL, LISTAGG ... WITHIN GROUP, CONNECT BY LEVEL, date + n, dbms_lob.substr, SYSTIMESTAMP),
+// and Oracle functions go to the stored functions of stubs/mariadb/oracle_functions.sql.
 using System.Collections.Generic;
+using System.Linq;
 using System.Text;
+using System.Text.RegularExpressions;
 
 namespace Oracle.ManagedDataAccess.Client
 {
     internal static class SqlTranslator
     {
+        private const RegexOptions I = RegexOptions.IgnoreCase | RegexOptions.Singleline;
+
+        /// <summary>
+        /// The MariaDB text of an Oracle statement. binds gets the placeholder names in order of
+        /// occurrence (@pN is binds[N]); intos gets the indexes of the binds a RETURNING ... INTO
+        /// fills, whose values come back as the statement's result set.
+        /// </summary>
+        internal static string Translate(string sql, List<string> binds, List<int> intos)
+        {
+            var literals = new List<string>();
+            string s = Mask(ReplaceBinds(sql, binds), literals);
+            var ret = Regex.Match(s, @"\breturn(?:ing)?\s+(.+?)\s+into\s+(@p\d+(?:\s*,\s*@p\d+)*)\s*;?\s*$", I);
+            if (ret.Success)
+            {
+                intos.AddRange(Regex.Matches(ret.Groups[2].Value, @"\d+").Cast<Match>().Select(m => int.Parse(m.Value)));
+                s = s.Substring(0, ret.Index) + "returning " + ret.Groups[1].Value;
+            }
+            // Column names MariaDB reserves and Oracle does not.
+            s = Regex.Replace(s, @"(?<![""\w])(body|change|key|require|return|show|ssl|use)(?![""\w])", "\"$1\"", I);
+            s = Regex.Replace(s, @"^(\s*delete)\s+(?!from\b)", "$1 from ", I);
+            s = Merge(s);
+            s = InsertAll(s);
+            s = UpdateView(s);
+            s = Regex.Replace(s, @"\bfrom\s+dual\s+connect\s+by\s+level\s*<=\s*(.+?)\s*$",
+                "from (with recursive ora_level(level) as (select 1 from dual union all select level + 1 from ora_level where level < $1) select level from ora_level) dual", I);
+            s = Functions(s);
+            return Unmask(s, literals);
+        }
+
+        /// <summary>Replaces each string literal by a marker, so the rewrites see no quoted text.</summary>
+        private static string Mask(string s, List<string> literals) =>
+            Regex.Replace(s, @"'(?:[^']|'')*'", m => { literals.Add(m.Value); return "\u0001" + (literals.Count - 1) + "\u0002"; });
+
+        private static string Unmask(string s, List<string> literals) =>
+            Regex.Replace(s, "\u0001(\\d+)\u0002", m => literals[int.Parse(m.Groups[1].Value)]);
+
+        /// <summary>MERGE INTO t USING dual ON (c) WHEN MATCHED THEN UPDATE ... WHEN NOT MATCHED THEN INSERT ...</summary>
+        private static string Merge(string s)
+        {
+            var m = Regex.Match(s, @"^\s*merge\s+into\s+(\w+)(\s+\w+)?\s+using\s+dual\s+on\s*\(", I);
+            if (!m.Success) return s;
+            int close = Close(s, m.Index + m.Length - 1);
+            string target = m.Groups[1].Value + m.Groups[2].Value, cond = s.Substring(m.Index + m.Length, close - m.Index - m.Length);
+            string rest = s.Substring(close + 1);
+            var upd = Regex.Match(rest, @"when\s+matched\s+then\s+update\s+set\s+(.+?)(?=\s+when\s+not\s+matched|\s*$)", I);
+            var ins = Regex.Match(rest, @"when\s+not\s+matched\s+then\s+insert\s*(\(.*?\))\s*values\s*(\(.*\))(?=\s+when\s+matched|\s*$)", I);
+            var parts = new List<string>();
+            if (upd.Success) parts.Add("update " + target + " set " + upd.Groups[1].Value + " where " + cond);
+            if (ins.Success)
+            {
+                string values = ins.Groups[2].Value;
+                values = values.Substring(1, Close(values, 0) - 1);
+                parts.Add("insert into " + m.Groups[1].Value + " " + ins.Groups[1].Value + " select " + values +
+                    " from dual where not exists (select 1 from " + target + " where " + cond + ")");
+            }
+            return string.Join("; ", parts);
+        }
+
+        /// <summary>INSERT ALL INTO t (...) VALUES (...) INTO ... SELECT ... FROM dual: one INSERT each.</summary>
+        private static string InsertAll(string s)
+        {
+            if (!Regex.IsMatch(s, @"^\s*insert\s+all\s", I)) return s;
+            s = Regex.Replace(s, @"\s+select\s+\*?\s*\w*\s*from\s+dual\s*$", "", I);
+            return string.Join("; ", Regex.Split(s.Trim().Substring(10), @"\binto\b", I)
+                .Where(p => p.Trim().Length > 0).Select(p => "insert into " + p.Trim()));
+        }
+
+        /// <summary>UPDATE (SELECT ... FROM t JOIN ... WHERE w) v SET v.c = x: the same update on the tables.</summary>
+        private static string UpdateView(string s)
+        {
+            var m = Regex.Match(s, @"^\s*update\s*\(\s*select\s+(.+?)\s+from\s+(.+?)(?:\s+where\s*(.*))?\)\s*(\w+)\s+set\s+(.*)$", I);
+            if (!m.Success) return s;
+            string all = null;
+            var cols = new Dictionary<string, string>(System.StringComparer.OrdinalIgnoreCase);
+            foreach (string item in Args(m.Groups[1].Value))
+            {
+                var c = Regex.Match(item, @"^(\w+)\.(\w+|\*)$");
+                if (!c.Success) continue;
+                if (c.Groups[2].Value == "*") all = c.Groups[1].Value;
+                else cols[c.Groups[2].Value] = item;
+            }
+            string set = Regex.Replace(m.Groups[5].Value, @"\b" + m.Groups[4].Value + @"\.(\w+)", c =>
+                cols.TryGetValue(c.Groups[1].Value, out string col) ? col : all + "." + c.Groups[1].Value, I);
+            return "update " + m.Groups[2].Value + " set " + set + (m.Groups[3].Success ? " where " + m.Groups[3].Value : "");
+        }
+
+        private static readonly Regex Call = new Regex(
+            @"\b(to_char|to_date|to_timestamp|to_number|to_clob|nlssort|listagg|dbms_lob\s*\.\s*substr|regexp_like|next_day|instr|regexp_substr|regexp_replace)\s*\(|\b(systimestamp|sysdate)\b", I);
+
+        /// <summary>Rewrites the Oracle function calls, inner calls first, and date + n.</summary>
+        private static string Functions(string s)
+        {
+            var sb = new StringBuilder();
+            int pos = 0;
+            for (var m = Call.Match(s, pos); m.Success; m = Call.Match(s, pos))
+            {
+                sb.Append(s, pos, m.Index - pos);
+                string name = Regex.Replace(m.Value, @"[\s(]", "").ToLowerInvariant(), call;
+                pos = m.Index + m.Length;
+                bool isDate = true;
+                if (name == "systimestamp" || name == "sysdate")
+                    call = name == "sysdate" ? "sysdate" : "current_timestamp(6)";
+                else
+                {
+                    int close = Close(s, pos - 1);
+                    var a = Args(s.Substring(pos, close - pos)).Select(Functions).ToList();
+                    pos = close + 1;
+                    isDate = name == "to_date" || name == "to_timestamp" || name == "next_day";
+                    switch (name)
+                    {
+                        case "to_char": call = "ora_to_char(" + Pad(a, 3) + ")"; break;
+                        case "to_date": case "to_timestamp": call = "to_date(" + Pad(a, 3) + ")"; break;
+                        case "to_number": case "nlssort": call = name + "(" + a[0] + ")"; break;
+                        case "to_clob": call = "(" + a[0] + ")"; break;
+                        case "dbms_lob.substr": call = "substr(" + a[0] + ", " + (a.Count > 2 ? a[2] : "1") + ", " + a[1] + ")"; break;
+                        case "regexp_like": call = "(" + a[0] + " regexp " + a[1] + ")"; break;
+                        case "next_day": call = "next_day(" + Pad(a, 2) + ")"; break;
+                        case "instr": call = a.Count > 2 ? "locate(" + a[1] + ", " + a[0] + ", " + a[2] + ")" : "instr(" + Pad(a, 2) + ")"; break;
+                        case "regexp_substr":
+                            call = a.Count > 2 ? "ora_regexp_substr(" + string.Join(", ", a.Take(2).Concat(new[] { a[2], a.Count > 3 ? a[3] : "1" })) + ")" : "regexp_substr(" + Pad(a, 2) + ")";
+                            break;
+                        case "regexp_replace":
+                            // Oracle's replacement may be left out or NULL: the matches are removed.
+                            call = "regexp_replace(" + a[0] + ", " + a[1] + ", " + (a.Count > 2 ? "nvl(" + a[2] + ", space(0))" : "space(0)") + ")";
+                            break;
+                        default:
+                            var w = Regex.Match(s.Substring(pos), @"^\s*within\s+group\s*\(\s*(order\s+by\s+.*?)\)", I);
+                            pos += w.Length;
+                            call = "group_concat(" + a[0] + " " + Functions(w.Groups[1].Value) + " separator " + (a.Count > 1 ? a[1] : "''") + ")";
+                            break;
+                    }
+                }
+                if (isDate)
+                {
+                    // Oracle adds days to a date with + and -; MariaDB would add to a number.
+                    var op = Regex.Match(s.Substring(pos), @"^\s*([+-])\s*(\d+(?:\.\d+)?|@p\d+|[\w.]+|\((?:[^()]|\((?:[^()]|\([^()]*\))*\))*\))", I);
+                    if (op.Success && !Regex.IsMatch(op.Groups[2].Value, @"^(to_date|to_timestamp|sysdate|systimestamp|next_day)\b", I))
+                    {
+                        call += " " + op.Groups[1].Value + " interval (" + Functions(op.Groups[2].Value) + ") day";
+                        pos += op.Length;
+                    }
+                }
+                sb.Append(call);
+            }
+            return sb.Append(s, pos, s.Length - pos).ToString();
+        }
+
+        private static string Pad(List<string> args, int count)
+        {
+            var a = new List<string>(args);
+            while (a.Count < count) a.Add("null");
+            return string.Join(", ", a);
+        }
+
+        /// <summary>The index of the parenthesis that closes the one at open.</summary>
+        private static int Close(string s, int open)
+        {
+            int depth = 0;
+            for (int i = open; i < s.Length; i++)
+            {
+                if (s[i] == '(') depth++;
+                else if (s[i] == ')' && --depth == 0) return i;
+            }
+            return s.Length - 1;
+        }
+
+        private static List<string> Args(string s)
+        {
+            var args = new List<string>();
+            int depth = 0, start = 0;
+            for (int i = 0; i < s.Length; i++)
+            {
+                if (s[i] == '(') depth++;
+                else if (s[i] == ')') depth--;
+                else if (s[i] == ',' && depth == 0) { args.Add(s.Substring(start, i - start).Trim()); start = i + 1; }
+            }
+            args.Add(s.Substring(start).Trim());
+            return args;
+        }
+
         /// <summary>
         /// Replaces each bind placeholder outside literals, quoted names and comments by @pN, N
         /// counting occurrences, and returns the placeholder names in order of occurrence.

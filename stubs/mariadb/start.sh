@@ -25,7 +25,7 @@ if ! sql -e "select 1" >/dev/null 2>&1; then
     fi
     (setsid mariadbd --no-defaults --datadir="$dir/data" --socket="$sock" --pid-file="$dir/mariadb.pid" \
         --log-error="$dir/error.log" --user="$me" --bind-address=127.0.0.1 --port=1521 \
-        --sql-mode=ORACLE,EMPTY_STRING_IS_NULL --lower-case-table-names=1 \
+        --sql-mode=ORACLE,EMPTY_STRING_IS_NULL,NO_BACKSLASH_ESCAPES --lower-case-table-names=1 \
         --character-set-server=utf8mb4 --collation-server=utf8mb4_bin --skip-log-bin \
         --max-connections=1000 --max-allowed-packet=256M --group-concat-max-len=1048576 \
         --innodb-buffer-pool-size=512M --innodb-flush-log-at-trx-commit=2 --default-time-zone=SYSTEM \
@@ -45,7 +45,7 @@ fi
 
 if [ "${ELVERIX_DB_RELOAD:-0}" = 1 ] || [ -z "$(sql -N -e "select 1 from information_schema.schemata where schema_name='$db'")" ]; then
     # Tables and seed are plain statements; routine files end each unit with a lone "/" as in SQL*Plus.
-    routines() { for f in "$@"; do echo 'DELIMITER $$'; sed 's#^/$#$$#' "$f"; echo 'DELIMITER ;'; done; }
+    routines() { for f in "$@"; do echo 'DELIMITER $$'; sed 's#^/$#$$#' "$f"; echo; echo 'DELIMITER ;'; done; }
     {
         echo "DROP DATABASE IF EXISTS \`$db\`; CREATE DATABASE \`$db\`; USE \`$db\`;"
         routines "$here"/oracle_functions.sql

@@ -1,0 +1,4 @@
+CREATE TABLE lib_acqapporderitem (
+    acqitemid NUMBER,
+    apporid NUMBER
+);

@@ -1,0 +1,4 @@
+CREATE TABLE lib_acqapprover (
+    budgetid NUMBER,
+    userid NUMBER
+);

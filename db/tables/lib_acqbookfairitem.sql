@@ -1,0 +1,4 @@
+CREATE TABLE lib_acqbookfairitem (
+    acqitemid NUMBER,
+    bfid NUMBER
+);

@@ -1,0 +1,23 @@
+CREATE TABLE lib_acqborrowingcash (
+    approver VARCHAR2(255),
+    brccreatedate VARCHAR2(30),
+    brccreatetime VARCHAR2(30),
+    brcfee VARCHAR2(255),
+    brcid VARCHAR2(50),
+    brcno VARCHAR2(255),
+    brcreason VARCHAR2(255),
+    brcstatus NUMBER,
+    brcsubmitdate VARCHAR2(30),
+    brcsubmitstatus NUMBER,
+    createofficer VARCHAR2(255),
+    printflag NUMBER,
+    recoverflag NUMBER,
+    responsible VARCHAR2(255),
+    returndate VARCHAR2(30),
+    returnofficer NUMBER,
+    sendmailflag NUMBER,
+    totalborrowing VARCHAR2(255),
+    totalinvoice VARCHAR2(255),
+    transferflag NUMBER,
+    upid NUMBER
+);

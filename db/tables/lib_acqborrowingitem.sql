@@ -1,0 +1,4 @@
+CREATE TABLE lib_acqborrowingitem (
+    acqitemid NUMBER,
+    brcid VARCHAR2(50)
+);

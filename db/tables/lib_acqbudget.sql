@@ -1,0 +1,23 @@
+CREATE TABLE lib_acqbudget (
+    acqbibid NUMBER,
+    amount NUMBER,
+    balance NUMBER,
+    budgetid NUMBER,
+    code VARCHAR2(255),
+    copyflag NUMBER,
+    enddate VARCHAR2(30),
+    lasttransacdate VARCHAR2(30),
+    lastupdate VARCHAR2(30),
+    lastusedate VARCHAR2(30),
+    lendflag NUMBER,
+    prefixabbnameeng VARCHAR2(255),
+    prefixabbnamethai VARCHAR2(255),
+    responsibilityunit NUMBER,
+    startdate VARCHAR2(30),
+    status NUMBER,
+    transferflag NUMBER,
+    usenewflag NUMBER,
+    vdnameeng VARCHAR2(255),
+    vdnameth VARCHAR2(255),
+    year VARCHAR2(255)
+);

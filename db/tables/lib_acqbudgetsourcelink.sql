@@ -1,0 +1,4 @@
+CREATE TABLE lib_acqbudgetsourcelink (
+    bgsourceid NUMBER,
+    upid NUMBER
+);

@@ -1,0 +1,6 @@
+CREATE TABLE lib_acqcashpolicy (
+    cashid NUMBER,
+    maxlimit NUMBER,
+    normallimit NUMBER,
+    useflag NUMBER
+);

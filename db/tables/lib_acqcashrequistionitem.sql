@@ -1,0 +1,4 @@
+CREATE TABLE lib_acqcashrequistionitem (
+    acqitemid NUMBER,
+    crtid VARCHAR2(50)
+);

@@ -1,0 +1,4 @@
+CREATE TABLE lib_acqclaimitem (
+    acqitemid NUMBER,
+    claimid NUMBER
+);

@@ -1,0 +1,4 @@
+CREATE TABLE lib_acqcmpitem (
+    acqitemid NUMBER,
+    cmpid NUMBER
+);

@@ -1,0 +1,4 @@
+CREATE TABLE lib_acqcreatetype (
+    crtypeid NUMBER,
+    crtypepdesc VARCHAR2(255)
+);

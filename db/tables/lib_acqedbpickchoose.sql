@@ -1,0 +1,14 @@
+CREATE TABLE lib_acqedbpickchoose (
+    edbid NUMBER,
+    pchauthor VARCHAR2(255),
+    pchdate VARCHAR2(30),
+    pchid NUMBER,
+    pchisbn VARCHAR2(255),
+    pchprice NUMBER,
+    pchstatus NUMBER,
+    pchtime VARCHAR2(30),
+    pchtitle VARCHAR2(255),
+    repeatflag NUMBER,
+    userid NUMBER
+);
+CREATE SEQUENCE lib_acqedbpickchoose_seq;

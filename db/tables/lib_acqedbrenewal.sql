@@ -1,0 +1,12 @@
+CREATE TABLE lib_acqedbrenewal (
+    edbrnapprover NUMBER,
+    edbrndate VARCHAR2(30),
+    edbrndocdate VARCHAR2(30),
+    edbrnid NUMBER,
+    edbrnnumber VARCHAR2(255),
+    edbrnprintflag NUMBER,
+    edbrnstatus NUMBER,
+    edbrntime VARCHAR2(30),
+    edbrnvendorflag NUMBER,
+    officerid NUMBER
+);

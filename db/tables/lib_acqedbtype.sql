@@ -1,0 +1,3 @@
+CREATE TABLE lib_acqedbtype (
+    edbtypeid NUMBER
+);

@@ -1,0 +1,4 @@
+CREATE TABLE lib_acqepossuggest (
+    locationid NUMBER,
+    positionid NUMBER
+);

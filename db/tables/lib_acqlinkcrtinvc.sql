@@ -1,0 +1,4 @@
+CREATE TABLE lib_acqlinkcrtinvc (
+    crtid VARCHAR2(50),
+    invid NUMBER
+);

@@ -1,0 +1,4 @@
+CREATE TABLE lib_acqlocationresp (
+    locationid NUMBER,
+    officerid NUMBER
+);

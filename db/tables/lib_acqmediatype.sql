@@ -1,0 +1,3 @@
+CREATE TABLE lib_acqmediatype (
+    useflag NUMBER
+);

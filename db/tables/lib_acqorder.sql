@@ -1,0 +1,20 @@
+CREATE TABLE lib_acqorder (
+    acqbibid NUMBER,
+    claimflag NUMBER,
+    isbookfair NUMBER,
+    officerid NUMBER,
+    orderdate VARCHAR2(30),
+    orderid NUMBER,
+    ordernumber VARCHAR2(255),
+    orderstatus NUMBER,
+    ordertime VARCHAR2(30),
+    printfalg NUMBER,
+    publisher VARCHAR2(255),
+    recoverflag NUMBER,
+    sendmailflag NUMBER,
+    title VARCHAR2(255),
+    totalmoney NUMBER,
+    transferflag NUMBER,
+    vdid NUMBER,
+    weight NUMBER
+);

@@ -1,0 +1,4 @@
+CREATE TABLE lib_acqorderitem (
+    acqitemid NUMBER,
+    orderid NUMBER
+);

@@ -1,0 +1,4 @@
+CREATE TABLE lib_acqpossuggest (
+    locationid NUMBER,
+    positionid NUMBER
+);

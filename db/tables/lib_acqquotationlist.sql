@@ -1,0 +1,5 @@
+CREATE TABLE lib_acqquotationlist (
+    acqitemid NUMBER,
+    qtflag NUMBER,
+    qtid NUMBER
+);

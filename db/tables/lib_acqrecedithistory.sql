@@ -1,0 +1,5 @@
+CREATE TABLE lib_acqrecedithistory (
+    editflag NUMBER,
+    editid NUMBER,
+    officerid NUMBER
+);

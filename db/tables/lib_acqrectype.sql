@@ -1,0 +1,13 @@
+CREATE TABLE lib_acqrectype (
+    acqrectypeid NUMBER,
+    continueflag NUMBER,
+    description CLOB,
+    dupcheckfield VARCHAR2(255),
+    necessaryfield VARCHAR2(255),
+    precatflag NUMBER,
+    preset008 VARCHAR2(255),
+    presetleader VARCHAR2(255),
+    rectypenameeng VARCHAR2(255),
+    rectypenamethai VARCHAR2(255),
+    slashbudgetflag NUMBER
+);

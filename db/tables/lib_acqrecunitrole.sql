@@ -1,0 +1,4 @@
+CREATE TABLE lib_acqrecunitrole (
+    officerid NUMBER,
+    unitid NUMBER
+);

@@ -1,0 +1,5 @@
+CREATE TABLE lib_acqreportdocitem (
+    acqitemid NUMBER,
+    docid NUMBER,
+    processid NUMBER
+);

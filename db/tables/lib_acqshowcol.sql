@@ -1,0 +1,4 @@
+CREATE TABLE lib_acqshowcol (
+    listcolumn VARCHAR2(255),
+    officerid NUMBER
+);

@@ -1,0 +1,22 @@
+CREATE TABLE lib_acqsrlregister (
+    acqbibid NUMBER,
+    acqitemid NUMBER,
+    acqmethod VARCHAR2(255),
+    fee VARCHAR2(255),
+    freqid NUMBER,
+    isfirstregis NUMBER,
+    lastupdate VARCHAR2(30),
+    locationid NUMBER,
+    note CLOB,
+    numyear NUMBER,
+    officerid NUMBER,
+    payamount NUMBER,
+    paydate VARCHAR2(30),
+    paydetail CLOB,
+    payfee VARCHAR2(255),
+    paytypeid NUMBER,
+    regid NUMBER,
+    startissue VARCHAR2(255),
+    startyear NUMBER,
+    vdid NUMBER
+);

@@ -1,0 +1,4 @@
+CREATE TABLE lib_acqsrlrenew (
+    note CLOB,
+    regid NUMBER
+);

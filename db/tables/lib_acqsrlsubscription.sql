@@ -1,0 +1,13 @@
+CREATE TABLE lib_acqsrlsubscription (
+    dateentered VARCHAR2(30),
+    enddate VARCHAR2(30),
+    invoiceno VARCHAR2(255),
+    isfirstregis NUMBER,
+    locationid NUMBER,
+    memberflag NUMBER,
+    memberno VARCHAR2(255),
+    officerid NUMBER,
+    regid NUMBER,
+    scrpid NUMBER,
+    vdid NUMBER
+);

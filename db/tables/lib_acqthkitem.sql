@@ -1,0 +1,4 @@
+CREATE TABLE lib_acqthkitem (
+    acqitemid NUMBER,
+    thkid NUMBER
+);

@@ -1,0 +1,5 @@
+CREATE TABLE lib_adddistrict (
+    districtid NUMBER,
+    districtname VARCHAR2(255),
+    provinceid VARCHAR2(50)
+);

@@ -1,0 +1,4 @@
+CREATE TABLE lib_authaction (
+    authactdetail CLOB,
+    authactid NUMBER
+);

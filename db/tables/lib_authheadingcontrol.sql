@@ -1,0 +1,4 @@
+CREATE TABLE lib_authheadingcontrol (
+    cpid NUMBER,
+    mhid VARCHAR2(50)
+);

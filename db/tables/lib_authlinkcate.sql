@@ -1,0 +1,4 @@
+CREATE TABLE lib_authlinkcate (
+    authid VARCHAR2(50),
+    categrpid VARCHAR2(50)
+);

@@ -1,0 +1,3 @@
+CREATE TABLE lib_blockcode (
+    blockdesth VARCHAR2(255)
+);

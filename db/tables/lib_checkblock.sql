@@ -1,0 +1,6 @@
+CREATE TABLE lib_checkblock (
+    blockid NUMBER,
+    locationid NUMBER,
+    overrideflag NUMBER,
+    pttypeid NUMBER
+);

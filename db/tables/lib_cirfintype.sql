@@ -1,0 +1,4 @@
+CREATE TABLE lib_cirfintype (
+    cirfintypeid NUMBER,
+    cirfintypename VARCHAR2(255)
+);

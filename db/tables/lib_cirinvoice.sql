@@ -1,0 +1,4 @@
+CREATE TABLE lib_cirinvoice (
+    clientid NUMBER,
+    invoiceid VARCHAR2(50)
+);

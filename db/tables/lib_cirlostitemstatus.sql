@@ -1,0 +1,4 @@
+CREATE TABLE lib_cirlostitemstatus (
+    lostitemstatusid NUMBER,
+    lostitemstatusname VARCHAR2(255)
+);

@@ -1,0 +1,4 @@
+CREATE TABLE lib_cirreturntype (
+    cirtypeid NUMBER,
+    cirtypename VARCHAR2(255)
+);

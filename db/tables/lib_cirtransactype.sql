@@ -1,0 +1,4 @@
+CREATE TABLE lib_cirtransactype (
+    cirtransacname VARCHAR2(255),
+    cirtransactypeid NUMBER
+);

@@ -1,0 +1,4 @@
+CREATE TABLE lib_colocation (
+    collectionid VARCHAR2(50),
+    locationid NUMBER
+);

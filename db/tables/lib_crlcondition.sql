@@ -1,0 +1,4 @@
+CREATE TABLE lib_crlcondition (
+    condtid NUMBER,
+    condtvalue2 VARCHAR2(255)
+);

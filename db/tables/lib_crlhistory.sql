@@ -1,0 +1,6 @@
+CREATE TABLE lib_crlhistory (
+    crlactionid NUMBER,
+    crlhisdate VARCHAR2(30),
+    crlid NUMBER,
+    officerid NUMBER
+);

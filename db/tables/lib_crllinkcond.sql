@@ -1,0 +1,4 @@
+CREATE TABLE lib_crllinkcond (
+    condtid NUMBER,
+    fieldid NUMBER
+);

@@ -1,0 +1,4 @@
+CREATE TABLE lib_crllinktable (
+    tableid NUMBER,
+    typeid VARCHAR2(50)
+);

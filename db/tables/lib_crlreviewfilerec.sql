@@ -1,0 +1,4 @@
+CREATE TABLE lib_crlreviewfilerec (
+    rvfid NUMBER,
+    rvfrecdata CLOB
+);

@@ -1,0 +1,4 @@
+CREATE TABLE lib_crltable (
+    tableid NUMBER,
+    tablename VARCHAR2(255)
+);

@@ -1,0 +1,5 @@
+CREATE TABLE lib_ddprivilege (
+    ddlevelid NUMBER,
+    maxdelivery NUMBER,
+    pttypeid NUMBER
+);

@@ -1,0 +1,14 @@
+CREATE TABLE lib_ddrequestgroup (
+    ddreqgrpcode NUMBER,
+    ddreqgrpdate VARCHAR2(30),
+    ddreqgrpid NUMBER,
+    ddreqgrpofficer VARCHAR2(255),
+    ddreqgrppaydate VARCHAR2(30),
+    ddreqgrppaytime VARCHAR2(30),
+    ddreqgrppaytype NUMBER,
+    ddreqgrpsumcost NUMBER,
+    ddreqgrpsumpay VARCHAR2(255),
+    ddreqgrptime VARCHAR2(30),
+    ddreqrespofficer VARCHAR2(255)
+);
+CREATE SEQUENCE lib_ddrequestgroup_seq;

@@ -1,0 +1,7 @@
+CREATE TABLE lib_i0 (
+    indexid NUMBER,
+    keyword VARCHAR2(255),
+    numbersort VARCHAR2(255),
+    phrasedisplay VARCHAR2(255),
+    phrasesort VARCHAR2(255)
+);

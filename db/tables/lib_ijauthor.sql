@@ -1,0 +1,3 @@
+CREATE TABLE lib_ijauthor (
+    indexid NUMBER
+);

@@ -1,0 +1,5 @@
+CREATE TABLE lib_invbchistory (
+    actid NUMBER,
+    invbcid NUMBER,
+    officerid NUMBER
+);

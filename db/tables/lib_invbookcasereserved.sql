@@ -1,0 +1,5 @@
+CREATE TABLE lib_invbookcasereserved (
+    invbcid NUMBER,
+    pointx VARCHAR2(255),
+    pointy VARCHAR2(255)
+);

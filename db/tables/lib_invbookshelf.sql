@@ -1,0 +1,22 @@
+CREATE TABLE lib_invbookshelf (
+    callnoend VARCHAR2(255),
+    callnoendsort VARCHAR2(255),
+    callnostart VARCHAR2(255),
+    callnostartsort VARCHAR2(255),
+    copyendsort VARCHAR2(255),
+    copystartsort VARCHAR2(255),
+    endcopy NUMBER,
+    endunit VARCHAR2(255),
+    indexstatus NUMBER,
+    initcopy NUMBER,
+    initunit VARCHAR2(255),
+    invbcid NUMBER,
+    shelfcol VARCHAR2(255),
+    shelfid NUMBER,
+    shelfname VARCHAR2(255),
+    shelfrow VARCHAR2(255),
+    shelfstatus NUMBER,
+    ukey VARCHAR2(255),
+    unitendsort VARCHAR2(255),
+    unitstartsort VARCHAR2(255)
+);

@@ -1,0 +1,5 @@
+CREATE TABLE lib_invbshistory (
+    actid NUMBER,
+    officerid NUMBER,
+    shelfid NUMBER
+);

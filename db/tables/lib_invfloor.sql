@@ -1,0 +1,10 @@
+CREATE TABLE lib_invfloor (
+    buildingname VARCHAR2(255),
+    description CLOB,
+    floorid NUMBER,
+    floorname VARCHAR2(255),
+    floorstatus NUMBER,
+    locationid NUMBER,
+    picturepath VARCHAR2(255),
+    zone VARCHAR2(255)
+);

@@ -1,0 +1,5 @@
+CREATE TABLE lib_invitemonshelf (
+    itemid VARCHAR2(50),
+    shelfid NUMBER,
+    status NUMBER
+);

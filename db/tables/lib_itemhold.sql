@@ -1,0 +1,4 @@
+CREATE TABLE lib_itemhold (
+    holdstatus NUMBER,
+    itemid VARCHAR2(50)
+);

@@ -1,0 +1,5 @@
+CREATE TABLE lib_itemlabel (
+    callno VARCHAR2(255),
+    itemid VARCHAR2(50),
+    locationid NUMBER
+);

@@ -1,0 +1,4 @@
+CREATE TABLE lib_itemsource (
+    description CLOB,
+    itemsourceid NUMBER
+);

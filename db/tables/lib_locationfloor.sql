@@ -1,0 +1,4 @@
+CREATE TABLE lib_locationfloor (
+    floorid NUMBER,
+    locationid NUMBER
+);

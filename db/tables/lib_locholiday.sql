@@ -1,0 +1,4 @@
+CREATE TABLE lib_locholiday (
+    holdate VARCHAR2(30),
+    locationid NUMBER
+);

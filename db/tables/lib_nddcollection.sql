@@ -1,0 +1,3 @@
+CREATE TABLE lib_nddcollection (
+    collectionid VARCHAR2(50)
+);

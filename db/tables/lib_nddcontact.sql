@@ -1,0 +1,4 @@
+CREATE TABLE lib_nddcontact (
+    tel VARCHAR2(255),
+    userid NUMBER
+);

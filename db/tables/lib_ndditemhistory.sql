@@ -1,0 +1,6 @@
+CREATE TABLE lib_ndditemhistory (
+    actid NUMBER,
+    actpersonid NUMBER,
+    rditemid NUMBER,
+    userflag NUMBER
+);

@@ -1,0 +1,5 @@
+CREATE TABLE lib_nddlocation (
+    duedateflag VARCHAR2(30),
+    locationid NUMBER,
+    pointdelflag VARCHAR2(255)
+);

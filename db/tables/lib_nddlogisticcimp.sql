@@ -1,0 +1,4 @@
+CREATE TABLE lib_nddlogisticcimp (
+    logisticcompid NUMBER,
+    logisticcompname VARCHAR2(255)
+);

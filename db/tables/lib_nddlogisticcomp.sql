@@ -1,0 +1,3 @@
+CREATE TABLE lib_nddlogisticcomp (
+    logisticcompname VARCHAR2(255)
+);

@@ -1,0 +1,4 @@
+CREATE TABLE lib_nddpointdeliver (
+    requestid NUMBER,
+    status NUMBER
+);

@@ -1,0 +1,4 @@
+CREATE TABLE lib_nddprocess (
+    actdetail CLOB,
+    processid NUMBER
+);

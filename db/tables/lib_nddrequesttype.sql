@@ -1,0 +1,7 @@
+CREATE TABLE lib_nddrequesttype (
+    costrate NUMBER,
+    ddreqtype VARCHAR2(255),
+    ddreqtypeid NUMBER,
+    maxtotalcost NUMBER,
+    statusid NUMBER
+);

@@ -1,0 +1,4 @@
+CREATE TABLE lib_noteview (
+    noteid NUMBER,
+    viewer VARCHAR2(255)
+);

@@ -1,0 +1,4 @@
+CREATE TABLE lib_pauthor (
+    bibid VARCHAR2(50),
+    indexid NUMBER
+);

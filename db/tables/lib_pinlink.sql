@@ -1,0 +1,6 @@
+CREATE TABLE lib_pinlink (
+    defaultparameter CLOB,
+    formid NUMBER,
+    icon VARCHAR2(255),
+    pinid NUMBER
+);

@@ -1,0 +1,4 @@
+CREATE TABLE lib_pjauthor (
+    indexid NUMBER,
+    jmarcid VARCHAR2(50)
+);

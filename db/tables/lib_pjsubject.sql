@@ -1,0 +1,4 @@
+CREATE TABLE lib_pjsubject (
+    indexid NUMBER,
+    jmarcid VARCHAR2(50)
+);

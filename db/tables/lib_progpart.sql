@@ -1,0 +1,4 @@
+CREATE TABLE lib_progpart (
+    partname VARCHAR2(255),
+    partvalue VARCHAR2(255)
+);

@@ -1,0 +1,4 @@
+CREATE TABLE lib_psubject (
+    bibid VARCHAR2(50),
+    indexid NUMBER
+);

@@ -1,0 +1,4 @@
+CREATE TABLE lib_ptfinlinkcir (
+    fintransacid NUMBER,
+    ftid NUMBER
+);

@@ -1,0 +1,5 @@
+CREATE TABLE lib_ptfinlinkcirculation (
+    cirid NUMBER,
+    ftid NUMBER,
+    status NUMBER
+);

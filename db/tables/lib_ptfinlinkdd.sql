@@ -1,0 +1,4 @@
+CREATE TABLE lib_ptfinlinkdd (
+    ddreqgrpid NUMBER,
+    ftid NUMBER
+);

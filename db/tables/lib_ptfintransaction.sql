@@ -1,0 +1,13 @@
+CREATE TABLE lib_ptfintransaction (
+    fininvoicecode VARCHAR2(255),
+    ftbalance NUMBER,
+    ftcurrentamount NUMBER,
+    ftdate VARCHAR2(30),
+    ftfundtransac VARCHAR2(255),
+    ftid NUMBER,
+    fttime VARCHAR2(30),
+    fttypeid NUMBER,
+    officerid NUMBER,
+    userid NUMBER
+);
+CREATE SEQUENCE lib_ptfintransaction_seq;

@@ -1,0 +1,4 @@
+CREATE TABLE lib_ptfintype (
+    fttypeid NUMBER,
+    fttypename VARCHAR2(255)
+);

@@ -1,0 +1,23 @@
+CREATE TABLE lib_ptmember (
+    address CLOB,
+    birthdate VARCHAR2(30),
+    contactaddress CLOB,
+    contactpostcode VARCHAR2(255),
+    contactprovid NUMBER,
+    email VARCHAR2(255),
+    fnameeng VARCHAR2(255),
+    fnamethai VARCHAR2(255),
+    gender VARCHAR2(255),
+    idenid VARCHAR2(20),
+    lnameeng VARCHAR2(255),
+    lnamethai VARCHAR2(255),
+    memberid NUMBER,
+    mobile VARCHAR2(255),
+    pcsdetailthai CLOB,
+    picpath VARCHAR2(255),
+    postcode VARCHAR2(255),
+    prefixid NUMBER,
+    provid VARCHAR2(50),
+    telhome VARCHAR2(255),
+    teloffice VARCHAR2(255)
+);

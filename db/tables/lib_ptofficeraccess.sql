@@ -1,0 +1,4 @@
+CREATE TABLE lib_ptofficeraccess (
+    offgrpid NUMBER,
+    roleid NUMBER
+);

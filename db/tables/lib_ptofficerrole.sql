@@ -1,0 +1,4 @@
+CREATE TABLE lib_ptofficerrole (
+    roleid NUMBER,
+    roleinitial VARCHAR2(255)
+);

@@ -1,0 +1,10 @@
+CREATE TABLE lib_ptprogram (
+    facultyid NUMBER,
+    programid NUMBER,
+    programinitialeng NUMBER,
+    programinitialthai NUMBER,
+    programnameeng VARCHAR2(255),
+    programnamethai VARCHAR2(255),
+    programstatus VARCHAR2(255)
+);
+CREATE SEQUENCE lib_ptprogram_seq;

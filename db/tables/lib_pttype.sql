@@ -1,0 +1,11 @@
+CREATE TABLE lib_pttype (
+    borlibflag NUMBER,
+    ptgid NUMBER,
+    pttypeid NUMBER,
+    pttypename VARCHAR2(255),
+    pttypenameeng VARCHAR2(255),
+    pttypenamethai VARCHAR2(255),
+    pttypestatus NUMBER,
+    selfcirflag NUMBER
+);
+CREATE SEQUENCE lib_pttype_seq;

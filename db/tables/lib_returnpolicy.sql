@@ -1,0 +1,4 @@
+CREATE TABLE lib_returnpolicy (
+    locationid NUMBER,
+    returnfrom VARCHAR2(255)
+);

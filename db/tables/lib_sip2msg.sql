@@ -1,0 +1,3 @@
+CREATE TABLE lib_sip2msg (
+    langcode VARCHAR2(255)
+);

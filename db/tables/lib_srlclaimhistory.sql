@@ -1,0 +1,8 @@
+CREATE TABLE lib_srlclaimhistory (
+    claimlstid NUMBER,
+    dateact VARCHAR2(30),
+    locationid NUMBER,
+    officerid NUMBER,
+    timeact VARCHAR2(30),
+    vdid NUMBER
+);

@@ -1,0 +1,8 @@
+CREATE TABLE lib_srlclaimlst (
+    checkinid NUMBER,
+    claimcnt NUMBER,
+    claimflag VARCHAR2(255),
+    claimlstid NUMBER,
+    emailflag VARCHAR2(255),
+    printflag VARCHAR2(255)
+);

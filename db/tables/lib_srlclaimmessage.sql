@@ -1,0 +1,5 @@
+CREATE TABLE lib_srlclaimmessage (
+    cdid NUMBER,
+    language VARCHAR2(255),
+    locationid NUMBER
+);

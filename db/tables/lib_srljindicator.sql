@@ -1,0 +1,6 @@
+CREATE TABLE lib_srljindicator (
+    description CLOB,
+    indicatorcode VARCHAR2(255),
+    indicatorno VARCHAR2(255),
+    tagid VARCHAR2(50)
+);

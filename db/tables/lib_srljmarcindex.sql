@@ -1,0 +1,5 @@
+CREATE TABLE lib_srljmarcindex (
+    checkinid NUMBER,
+    jmarcid VARCHAR2(50),
+    recid NUMBER
+);

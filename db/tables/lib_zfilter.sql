@@ -1,0 +1,4 @@
+CREATE TABLE lib_zfilter (
+    subfield CLOB,
+    tagid VARCHAR2(50)
+);

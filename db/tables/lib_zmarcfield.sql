@@ -1,0 +1,5 @@
+CREATE TABLE lib_zmarcfield (
+    attribid NUMBER,
+    marcfield CLOB,
+    subfield CLOB
+);
