@@ -48,11 +48,11 @@ Public Class IndexZ39
     End Function
 
     ''' <summary>
-    ''' Removal must succeed first; if it fails, including when the record has no data, nothing is
-    ''' inserted.
+    ''' The old copy is removed first. The server refuses to remove a record it does not hold, as
+    ''' with a record indexed for the first time, so the insert alone decides the result.
     ''' </summary>
     Public Function updateZ39(bibid As String) As Boolean
-        If Not removeZ39(bibid) Then Return False
+        removeZ39(bibid)
         If Not insertZ39(bibid) Then Return False
         Return True
     End Function

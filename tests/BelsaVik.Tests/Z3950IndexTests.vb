@@ -1,0 +1,49 @@
+Imports BelsaVik.Database
+Imports Zoom.Net
+
+''' <summary>
+''' Search indexing into the Z39.50 server (IndexZ39.Service, as Cataloging runs it in process when
+''' ServiceIndexZ39 is FALSE) against Zebra as test.sh starts it, with the parameters of
+''' db/seed/search_servers.sql; found again the way FrmZSearch searches.
+''' </summary>
+Public Class Z3950IndexTests
+    Public Sub New()
+        DbConfig.Server = "127.0.0.1"
+        DbConfig.Service = If(Environment.GetEnvironmentVariable("ELVERIX_DB"), "wulibph4")
+        DbConfig.DbUser = "dbalib"
+        DbConfig.DBPwd = "<DB_PASSWORD>"
+    End Sub
+
+    Private Shared Function Hits(ByVal title As String) As UInteger
+        Dim conn As IConnection = IConnectionFactory.Create(Parameters.getParam("Z3950Server"), CInt(Parameters.getParam("Z3950Port")))
+        conn.DatabaseName = Parameters.getParam("Z3950DB")
+        conn.Syntax = RecordSyntax.USMARC
+        Try
+            Return conn.Search(IPrefixQueryFactory.Create("@attr 1=4 """ & title & """")).Size
+        Finally
+            conn.Dispose()
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub SavedRecordIsIndexedThenReplaced()
+        Dim bibid As String = "z" & Guid.NewGuid.ToString("N").Substring(0, 9)
+        Dim db As New DbExecute
+        db.Execute("insert into lib_bibleader (bibid, leader) values (:bibid, :leader)",
+                   New SQLParam(":bibid", bibid), New SQLParam(":leader", "00000nam a2200000   4500"))
+        db.Execute("insert into lib_bibdirdf (bibid, tagid, indicator1, indicator2, subfield, linenumber) values (:bibid, '245', '1', '0', :title, 1)",
+                   New SQLParam(":bibid", bibid), New SQLParam(":title", ChrW(31) & "aFirst " & bibid & " /"))
+        db.Execute("insert into lib_bibindex (bibid) values (:bibid)", New SQLParam(":bibid", bibid))
+        Assert.Equal("", db.GetError)
+
+        Assert.True(New IndexZ39.Service().SpecificUpdate(bibid))
+        Assert.Equal(1UI, Hits("First " & bibid))
+        Assert.Equal("1", db.GetResult("select indexz39 from lib_bibindex where bibid=:bibid", New SQLParam(":bibid", bibid)))
+
+        db.Execute("update lib_bibdirdf set subfield=:title where bibid=:bibid",
+                   New SQLParam(":title", ChrW(31) & "aSecond " & bibid & " /"), New SQLParam(":bibid", bibid))
+        Assert.True(New IndexZ39.Service().SpecificUpdate(bibid))
+        Assert.Equal(0UI, Hits("First " & bibid))
+        Assert.Equal(1UI, Hits("Second " & bibid))
+    End Sub
+End Class
