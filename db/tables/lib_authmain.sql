@@ -15,5 +15,6 @@ CREATE TABLE lib_authmain (
     seealsostatus VARCHAR2(255),
     seeid VARCHAR2(50),
     seestatus VARCHAR2(255),
-    typeid VARCHAR2(50)
+    typeid VARCHAR2(50),
+    setcategorystatus NUMBER
 );

@@ -6,5 +6,6 @@ CREATE TABLE lib_crlfield (
     fieldtype VARCHAR2(255),
     listfieldname VARCHAR2(255),
     tablefieldname VARCHAR2(255),
-    tableid NUMBER
+    tableid NUMBER,
+    gbflag NUMBER
 );

@@ -4,5 +4,6 @@ CREATE TABLE lib_dccrosswalk (
     mainconvert VARCHAR2(255),
     subfield CLOB,
     subfieldcheck CLOB,
-    tagid VARCHAR2(50)
+    tagid VARCHAR2(50),
+    priority VARCHAR2(10)
 );

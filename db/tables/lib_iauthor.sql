@@ -1,3 +1,8 @@
+-- The author index's headings (IndexApp.Index); lib_pauthor holds the records that post to them.
 CREATE TABLE lib_iauthor (
-    indexid NUMBER
+    indexid NUMBER,
+    numbersort VARCHAR2(255),
+    phrasesort VARCHAR2(1000),
+    phrasedisplay VARCHAR2(2000),
+    keyword VARCHAR2(1000)
 );

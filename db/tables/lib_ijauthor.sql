@@ -1,3 +1,8 @@
+-- The jauthor index's headings (IndexApp.Index); lib_pjauthor holds the records that post to them.
 CREATE TABLE lib_ijauthor (
-    indexid NUMBER
+    indexid NUMBER,
+    numbersort VARCHAR2(255),
+    phrasesort VARCHAR2(1000),
+    phrasedisplay VARCHAR2(2000),
+    keyword VARCHAR2(1000)
 );

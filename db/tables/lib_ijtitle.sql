@@ -1,7 +1,8 @@
+-- The jtitle index's headings (IndexApp.Index); lib_pjtitle holds the records that post to them.
 CREATE TABLE lib_ijtitle (
     indexid NUMBER,
-    keyword VARCHAR2(255),
     numbersort VARCHAR2(255),
-    phrasedisplay VARCHAR2(255),
-    phrasesort VARCHAR2(255)
+    phrasesort VARCHAR2(1000),
+    phrasedisplay VARCHAR2(2000),
+    keyword VARCHAR2(1000)
 );

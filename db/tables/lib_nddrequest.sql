@@ -28,5 +28,7 @@ CREATE TABLE lib_nddrequest (
     tel VARCHAR2(255),
     totalcost NUMBER,
     trackingcode VARCHAR2(255),
-    userid NUMBER
+    userid NUMBER,
+    requestdate VARCHAR2(30),
+    requesttime VARCHAR2(30)
 );

@@ -1,4 +1,7 @@
+-- The records that post to the subject index's headings (lib_isubject).
 CREATE TABLE lib_psubject (
+    postid NUMBER,
+    indexid NUMBER,
     bibid VARCHAR2(50),
-    indexid NUMBER
+    tagid VARCHAR2(10)
 );

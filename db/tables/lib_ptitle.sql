@@ -1,5 +1,7 @@
+-- The records that post to the title index's headings (lib_ititle).
 CREATE TABLE lib_ptitle (
-    bibid VARCHAR2(50),
+    postid NUMBER,
     indexid NUMBER,
-    tagid VARCHAR2(50)
+    bibid VARCHAR2(50),
+    tagid VARCHAR2(10)
 );

@@ -25,5 +25,6 @@ CREATE TABLE lib_srlcheckin (
     orderno NUMBER,
     prevstatusdate VARCHAR2(30),
     receivedate VARCHAR2(30),
-    tagline NUMBER
+    tagline NUMBER,
+    picflag NUMBER
 );

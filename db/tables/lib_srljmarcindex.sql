@@ -1,5 +1,6 @@
 CREATE TABLE lib_srljmarcindex (
     checkinid NUMBER,
     jmarcid VARCHAR2(50),
-    recid NUMBER
+    recid NUMBER,
+    leader VARCHAR2(255)
 );
