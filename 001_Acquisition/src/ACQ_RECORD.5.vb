@@ -481,7 +481,7 @@ Partial Public Class ACQ_RECORD
         End Try
         Return DtBudget
     End Function
-    Public Function GetDupBeforeAddBudget(ByVal budgetcode As String, ByRef budgetid As String) As DataTable
+    Public Function GetDupBeforeAddBudget(ByVal budgetcode As String, Optional ByRef budgetid As String = "") As DataTable
         Dim strSQL As String = ""
         Dim strResult As String = ""
         Dim exc As New DbExecute

@@ -110,7 +110,7 @@ Partial Public Class AcqSerialClass
         Dim DbExecute As New Database.DbExecute
         Dim ExtendPeriod As Integer = 0
         strSQL = "select * from lib_acqclaimpolicy where claimtype='extend'"
-        vDataTable = DbExecute.GetRows(strSQL:=strSQL)
+        vDataTable = DbExecute.GetRows(strSQL)
         If vDataTable Is Nothing OrElse vDataTable.Rows.Count = 0 Then
             ExtendPeriod = 0
         Else
@@ -136,8 +136,8 @@ Partial Public Class AcqSerialClass
             ' byte. 'd' marks a deleted record, which is excluded.
             strSQL &= " and (substr(leader,6,1)<>'d')"
             strSQL &= " and locationid= :locationid"
-            rtnStr = DbExecute.GetResult(strSQL:=strSQL,
-                                                SQLParam:={New SQLParam(":bibid", bibid, OracleDbType.Varchar2, 100),
+            rtnStr = DbExecute.GetResult(strSQL,
+                                                {New SQLParam(":bibid", bibid, OracleDbType.Varchar2, 100),
                                                             New SQLParam(":locationid", LibConfig.LocationID, OracleDbType.Varchar2, 100)})
 
         Catch ex As Exception

@@ -522,12 +522,12 @@ Public Class DlgAddCompliment
                         Dim REPEATFLAG As Boolean
                         Dim BIBID2 As String = ""
                         Dim Note2 As String = ""
-                        ' On a parallel site the check goes through GlobalVar.norvilorDORLAVEX, whose
+                        ' On a parallel site the check goes through GlobalVar.walaiDORLAVEX, whose
                         ' ByRef arguments supply the note and BIBID. Otherwise
                         ' objSuggestion.CheckRepeat fills its own properties. In both branches the
                         ' repeat flag is read from objSuggestion.
                         If GlobalVar.isParallelSite Then
-                            MsgText = GlobalVar.norvilorDORLAVEX.CheckMessageRepeat(objClass.ReTextToInsert(book.TITLE), objClass.ReTextToInsert(book.AUTHOR), book.ISBN, book.YEAR, book.EDITION, REPEATFLAG, BIBID2, Note2)
+                            MsgText = GlobalVar.walaiDORLAVEX.CheckMessageRepeat(objClass.ReTextToInsert(book.TITLE), objClass.ReTextToInsert(book.AUTHOR), book.ISBN, book.YEAR, book.EDITION, REPEATFLAG, BIBID2, Note2)
                             book.REPEATNOTE = Note2
                             book.BIBID = BIBID2
                             book.RACQBIBID = objSuggestion._ACQBIBID
@@ -773,7 +773,7 @@ Public Class DlgAddCompliment
                         Dim BIBID2 As String = ""
                         Dim Note2 As String = ""
                         If GlobalVar.isParallelSite Then
-                            MsgText = GlobalVar.norvilorDORLAVEX.CheckMessageRepeat(objClass.ReTextToInsert(media.TITLE), objClass.ReTextToInsert(media.AUTHOR), media.ISBN, media.YEAR, media.EDITION, REPEATFLAG, BIBID2, Note2)
+                            MsgText = GlobalVar.walaiDORLAVEX.CheckMessageRepeat(objClass.ReTextToInsert(media.TITLE), objClass.ReTextToInsert(media.AUTHOR), media.ISBN, media.YEAR, media.EDITION, REPEATFLAG, BIBID2, Note2)
                             media.REPEATNOTE = Note2
                             media.BIBID = BIBID2
                             media.RACQBIBID = objSuggestion._ACQBIBID
@@ -901,7 +901,7 @@ Public Class DlgAddCompliment
                         Dim BIBID2 As String = ""
                         Dim Note2 As String = ""
                         If GlobalVar.isParallelSite Then
-                            MsgText = GlobalVar.norvilorDORLAVEX.CheckMessageRepeat(objClass.ReTextToInsert(media.TITLE), objClass.ReTextToInsert(media.AUTHOR), media.ISBN, media.YEAR, media.EDITION, REPEATFLAG, BIBID2, Note2)
+                            MsgText = GlobalVar.walaiDORLAVEX.CheckMessageRepeat(objClass.ReTextToInsert(media.TITLE), objClass.ReTextToInsert(media.AUTHOR), media.ISBN, media.YEAR, media.EDITION, REPEATFLAG, BIBID2, Note2)
                             media.REPEATNOTE = Note2
                             media.BIBID = BIBID2
                             media.RACQBIBID = objSuggestion._ACQBIBID

@@ -10,6 +10,15 @@ Partial Public Class DlgCreateRecord
     Private formId As String = FunctionFormID._DlgCreateRecord
     Private objClass As New AcqClass
     Private acqRecord As New ACQ_RECORD
+    Private CloseCreateRecord As CloseLoading
+
+    ''' <summary>
+    ''' The mode Patron's search dialog opens in: 0 searches users and hands back both the user and
+    ''' the member id.
+    ''' </summary>
+    Private Enum AbsSearchType
+        PatronState = 0
+    End Enum
 
 #Region "Properties"
     ''' <summary>

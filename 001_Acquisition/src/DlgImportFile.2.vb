@@ -1,6 +1,8 @@
 Partial Public Class DlgImportFile
     Inherits BelsaVik._inheritForm
 
+    Private Property GrobleID As String
+    Private Property GrobleName As String
 
     Private Sub DlgImportFile_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         dbType = acqRecord.GetTypePolicy()

@@ -419,7 +419,7 @@ Public Class DlgImportItem
                 Dim CRepeatnote As String = ""
                 Dim CRepeat As Boolean
                 If GlobalVar.isParallelSite = True Then
-                    strMessage = GlobalVar.norvilorDORLAVEX.CheckMessageRepeat(_book.TITLE, _book.AUTHOR, _book.ISBN, _book.YEAR, _book.EDITION, CRepeat, CPrepno, CRepeatnote)
+                    strMessage = GlobalVar.walaiDORLAVEX.CheckMessageRepeat(_book.TITLE, _book.AUTHOR, _book.ISBN, _book.YEAR, _book.EDITION, CRepeat, CPrepno, CRepeatnote)
                     checkRepeat = CRepeat
                     _book.BIBID = CPrepno
                     _book.REPEATNOTE = CRepeatnote
@@ -525,7 +525,7 @@ Public Class DlgImportItem
                         Dim BRepeatnote As String = ""
                         Dim BRepeat As Boolean
                         If GlobalVar.isParallelSite = True Then
-                            strMessage = GlobalVar.norvilorDORLAVEX.CheckMessageRepeat(_book.TITLE, _book.AUTHOR, _book.ISBN, _book.YEAR, _book.EDITION, BRepeat, BPrepno, BRepeatnote)
+                            strMessage = GlobalVar.walaiDORLAVEX.CheckMessageRepeat(_book.TITLE, _book.AUTHOR, _book.ISBN, _book.YEAR, _book.EDITION, BRepeat, BPrepno, BRepeatnote)
                             checkRepeat = BRepeat
                             _book.BIBID = BPrepno
                             _book.REPEATNOTE = BRepeatnote
@@ -613,7 +613,7 @@ Public Class DlgImportItem
                             Dim CMPRepeatnote As String = ""
                             Dim CMPRepeat As Boolean
                             If GlobalVar.isParallelSite = True Then
-                                strMessage = GlobalVar.norvilorDORLAVEX.CheckMessageRepeat(_book.TITLE, _book.AUTHOR, _book.ISBN, _book.YEAR, _book.EDITION, CMPRepeat, CMPPrepno, CMPRepeatnote)
+                                strMessage = GlobalVar.walaiDORLAVEX.CheckMessageRepeat(_book.TITLE, _book.AUTHOR, _book.ISBN, _book.YEAR, _book.EDITION, CMPRepeat, CMPPrepno, CMPRepeatnote)
                                 checkRepeat = CMPRepeat
                                 _book.BIBID = CMPPrepno
                                 _book.REPEATNOTE = CMPRepeatnote
@@ -695,7 +695,7 @@ Public Class DlgImportItem
                             Dim THsRepeatnote As String = ""
                             Dim THsRepeat As Boolean
                             If GlobalVar.isParallelSite = True Then
-                                strMessage = GlobalVar.norvilorDORLAVEX.CheckMessageRepeat(_book.TITLE, _book.AUTHOR, _book.ISBN, _book.YEAR, _book.EDITION, THsRepeat, THsPrepno, THsRepeatnote)
+                                strMessage = GlobalVar.walaiDORLAVEX.CheckMessageRepeat(_book.TITLE, _book.AUTHOR, _book.ISBN, _book.YEAR, _book.EDITION, THsRepeat, THsPrepno, THsRepeatnote)
                                 checkRepeat = THsRepeat
                                 _book.BIBID = THsPrepno
                                 _book.REPEATNOTE = THsRepeatnote

@@ -164,7 +164,7 @@ Public Class DlgPurchaseDetail
     Private Sub btOk_Click(sender As Object, e As EventArgs) Handles btOk.Click
         If MessageBox.Show(getMessage("ยืนยันการบันทึกจัดซื้อหรือไม่"), "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             ' Insert mode passes DupReport, while the previews pass Nothing in view mode.
-            Dim DlgSlashDetail As New DlgSlashDetail(dtRecord, unitskip, FormStateSlash.InsertMode, DupReport)
+            Dim DlgSlashDetail As New DlgSlashDetail(dtRecord, unitskip, SlashType.Slash, DupReport)
             DlgSlashDetail.NoteSlash = tbxNote.Text
             Me.Hide()
             ' Rejectlist is copied and OK is set only when the slash dialog returns OK.
@@ -180,7 +180,7 @@ Public Class DlgPurchaseDetail
     End Sub
 
     Private Sub btPreview_Click(sender As Object, e As EventArgs) Handles btPreview.Click
-        Dim DlgSlashDetail As New DlgSlashDetail(dtRecord, unitskip, FormStateSlash.ViewMode, Nothing)
+        Dim DlgSlashDetail As New DlgSlashDetail(dtRecord, unitskip, SlashType.Preview, Nothing)
         DlgSlashDetail.ShowDialog()
     End Sub
 
@@ -197,7 +197,7 @@ Public Class DlgPurchaseDetail
                         Query = String.Format("UNITID  = {0}", BGUntid)
                     End If
                     Dim dv As New DataView(dtRecord, Query, "", DataViewRowState.CurrentRows)
-                    Dim DlgSlashDetail As New DlgSlashDetail(dv.ToTable(), unitskip, FormStateSlash.ViewMode, Nothing)
+                    Dim DlgSlashDetail As New DlgSlashDetail(dv.ToTable(), unitskip, SlashType.Preview, Nothing)
                     DlgSlashDetail.ShowDialog()
                 End If
 

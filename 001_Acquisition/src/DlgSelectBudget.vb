@@ -12,6 +12,7 @@ Public Class DlgSelectBudget
     Dim formId As Integer = GlobalVar._DlgSelectBudget
     Dim objBudget As New Budget
     Dim strSQL As String = ""
+    Dim _ErrorTitle As String = ""
     Dim curYear As String = ""
     Dim tvdt As New DataTable("TreeNodeData")
     Dim yDt As New DataTable("year")

@@ -6,6 +6,7 @@ Partial Public Class EDB
 #Region "Variable Declare"
     Private formId As Integer = GlobalVar._AcqSQL
     Private strSQL As String = ""
+    Private MsgAlertMsg As String = ""
 
     Dim objClass As New AcqClass
     Dim objPolicy As New Policy

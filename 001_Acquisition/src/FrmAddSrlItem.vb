@@ -152,7 +152,7 @@ Public Class FrmAddSrlItem
 
         Dim ordercreateby As String = ""
         If Me.memberid = "" Then
-            ordercreateby = objClass.GetMemberidByOfficerid(BelsaVik.Member.Users.UserID())
+            ordercreateby = objClass.GetMemberidByOfficerid(BelsaVik.Member.Users.UserID)
         Else
             ordercreateby = Me.memberid
         End If
@@ -371,7 +371,7 @@ Public Class FrmAddSrlItem
 
         Dim ordercreateby As String = ""
         If Me.memberid = "" Then
-            ordercreateby = objClass.GetMemberidByOfficerid(BelsaVik.Member.Users.UserID())
+            ordercreateby = objClass.GetMemberidByOfficerid(BelsaVik.Member.Users.UserID)
         Else
             ordercreateby = Me.memberid
         End If

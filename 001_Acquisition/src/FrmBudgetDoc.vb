@@ -30,7 +30,7 @@ Public Class FrmBudgetDoc
         InitializeComponent()
 
         _doctype = type
-        loadFtpPath("4", False, picPath, picUsername, picPwd, "")
+        PicParameter.loadFtpPath("4", False, picPath, picUsername, picPwd, "")
         ' Row 0 is read without a check, so an empty table throws here. The table needs at least
         ' one row and a "docname" column.
         Me.Text = docDT.Rows(0)("docname").ToString
@@ -54,7 +54,7 @@ Public Class FrmBudgetDoc
         ' _name is the report title for the summary reports and also serves as the header's
         ' document name.
         _name = reportname
-        loadFtpPath("4", False, picPath, picUsername, picPwd, "")
+        PicParameter.loadFtpPath("4", False, picPath, picUsername, picPwd, "")
         ' This constructor handles summary, use, transfer and borrow only. Passing cancel leaves
         ' the viewer with no report.
         Select Case type

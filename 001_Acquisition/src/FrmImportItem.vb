@@ -448,7 +448,7 @@ Public Class FrmImportItem
                             ' suggestion check fills BIBID, the note and RACQBIBID.
                             If isParallelSite Then
 
-                                check = norvilorDORLAVEX.CheckMessageRepeat(book.TITLE, book.AUTHOR, book.ISBN, book.YEAR, book.EDITION, checkRepeatByMainSite, checkBibIDByMainSite, checkRepeatNoteByMainSite)
+                                check = walaiDORLAVEX.CheckMessageRepeat(book.TITLE, book.AUTHOR, book.ISBN, book.YEAR, book.EDITION, checkRepeatByMainSite, checkBibIDByMainSite, checkRepeatNoteByMainSite)
                                 checkRepeat = checkRepeatByMainSite
                                 book.BIBID = checkBibIDByMainSite
                                 book.REPEATNOTE = checkRepeatNoteByMainSite
@@ -539,7 +539,7 @@ Public Class FrmImportItem
                             Dim checkBibIDByMainSite As String = ""
                             Dim checkRepeatNoteByMainSite As String = ""
                             If isParallelSite Then
-                                check = norvilorDORLAVEX.CheckMessageRepeat(book.TITLE, book.AUTHOR, book.ISBN, book.YEAR, book.EDITION, checkRepeatByMainSite, checkBibIDByMainSite, checkRepeatNoteByMainSite)
+                                check = walaiDORLAVEX.CheckMessageRepeat(book.TITLE, book.AUTHOR, book.ISBN, book.YEAR, book.EDITION, checkRepeatByMainSite, checkBibIDByMainSite, checkRepeatNoteByMainSite)
                                 checkRepeat = checkRepeatByMainSite
                                 book.BIBID = checkBibIDByMainSite
                                 book.REPEATNOTE = checkRepeatNoteByMainSite
@@ -622,7 +622,7 @@ Public Class FrmImportItem
                             Dim checkBibIDByMainSite As String = ""
                             Dim checkRepeatNoteByMainSite As String = ""
                             If isParallelSite Then
-                                check = norvilorDORLAVEX.CheckMessageRepeat(book.TITLE, book.AUTHOR, book.ISBN, book.YEAR, book.EDITION, checkRepeatByMainSite, checkBibIDByMainSite, checkRepeatNoteByMainSite)
+                                check = walaiDORLAVEX.CheckMessageRepeat(book.TITLE, book.AUTHOR, book.ISBN, book.YEAR, book.EDITION, checkRepeatByMainSite, checkBibIDByMainSite, checkRepeatNoteByMainSite)
                                 checkRepeat = checkRepeatByMainSite
                                 book.BIBID = checkBibIDByMainSite
                                 book.REPEATNOTE = checkRepeatNoteByMainSite

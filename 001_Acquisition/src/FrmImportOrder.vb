@@ -540,7 +540,7 @@ comp:
                                 ' empty, while the general check fills it from the suggestion
                                 ' record.
                                 If BelsaVik.Library.LibConfig.OrgCode.ToLower = "dorlavex" Then
-                                    msg = GlobalVar.norvilorDORLAVEX.CheckMessageRepeat(objBook.TITLE, objBook.AUTHOR, objBook.ISBN, objBook.YEAR, objBook.EDITION, isRepeat, bibid, rpNote)
+                                    msg = GlobalVar.walaiDORLAVEX.CheckMessageRepeat(objBook.TITLE, objBook.AUTHOR, objBook.ISBN, objBook.YEAR, objBook.EDITION, isRepeat, bibid, rpNote)
                                     checkRepeat = isRepeat
                                     objBook.BIBID = bibid
                                     objBook.REPEATNOTE = rpNote

@@ -219,7 +219,7 @@ Public NotInheritable Class FrmMenu
     ''' Opens a node's screen as a single left click would, so callers get the same
     ''' one-instance-per-screen behaviour. The handler never reads sender, so Nothing is passed.
     ''' </summary>
-    Public Sub MenuClick(ByVal treeNode As System.Windows.Forms.TreeNode)
+    Public Sub MenuClick(ByVal treeNode As System.Windows.Forms.TreeNode) Implements BelsaVik.ItfMenu.MenuClick
         trvMenu_NodeMouseClick(Nothing, New Windows.Forms.TreeNodeMouseClickEventArgs(treeNode, Windows.Forms.MouseButtons.Left, 1, 0, 0))
     End Sub
 

@@ -314,4 +314,12 @@ Module GlobalVar
         View = 2
     End Enum
 
+    ''' <summary>
+    ''' The e-database status a document moves its databases to (lib_acqedb.edbstatus), as the
+    ''' approval screen reads them: 220 waits for the renewal's approval.
+    ''' </summary>
+    Public Enum docType
+        RENEWAL = 220
+    End Enum
+
 End Module

@@ -1,5 +1,4 @@
 Imports System.Windows.Forms
-Imports BelsaVik = WALAI.Library
 
 Partial Public Class Resource
 

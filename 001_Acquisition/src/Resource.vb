@@ -9,6 +9,20 @@ Partial Public Class Resource
     Dim objItem As New AcqMgnItem
     Dim objPolicy As New Policy
     Dim strSQL As String = ""
+
+    ''' <summary>
+    ''' lib_acqitem.processid of the items the receipt screen inspects: 603, all copies received.
+    ''' </summary>
+    Public Enum ResourceType
+        BookResource = 603
+    End Enum
+
+    ''' <summary>
+    ''' lib_item.itemstatusid an item gets when its inspection is cancelled: 16.
+    ''' </summary>
+    Public Enum ResourceStatus
+        ACQ_EXAMINE_CANCEL = 16
+    End Enum
     ''' <summary>
     ''' Field initialisers run once per Resource instance, so these values stay fixed for the
     ''' instance's lifetime rather than being read per call.

@@ -94,7 +94,7 @@ Partial Public Class UcNoReceiptOrder
                         Dim checkQTY As Integer = 0 'จำนวนที่ตรวจรับทั้งหมด
                         '-----ค้าหารายการ item ทั้งหมด---------------------------------------------------------
                         Dim dr1() As DataRow = ResourceDT.Select(acqbibFilter)
-                        dtItem = objResource.QueryBIBandITEMRecepit(603, dr1(0).Item("acqbibid").ToString, db) 'BIB items
+                        dtItem = objResource.QueryBIBandITEMRecepit(603, dr1(0).Item("acqbibid").ToString, cmd) 'BIB items
                         '--------เก็บรายการทั้งหมดลง arraylist-----------------------------------------------------
                         For row As Integer = 0 To dtItem.Rows.Count - 1
                             itemList.Add(dtItem.Rows(row).Item("acqitemid").ToString) 'เก็บรายการ item ทั้งหมดของ bib นั้น 

@@ -15,9 +15,29 @@ Enum ProcessStatus
     WaitforACQ = 2
 End Enum
 
+Public Module AcqEnum
+
 Public Enum acqSort
     Defaultvalue = 0
     titleauthor = 1
     actdate = 2
     publisher = 3
 End Enum
+
+''' <summary>
+''' lib_acqitem.processid of an item on its way to an order: 301 once its budget is checked, 304
+''' once its approval order is approved and it waits for a purchase order.
+''' </summary>
+Public Enum acqItemStatus
+    Verified = 301
+    PurchaseOrder = 304
+End Enum
+
+''' <summary>
+''' lib_acqapproveorder.apporstatus: 2 once the approval order is cancelled.
+''' </summary>
+Public Enum acqAPPORStatus
+    Canceled = 2
+End Enum
+
+End Module

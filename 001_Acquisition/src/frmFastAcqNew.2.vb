@@ -15,7 +15,7 @@ Partial Public Class frmFastAcqNew : Inherits _inheritForm
 
     Private Property dtinfomation As DataTable
     Private objClass As New AcqClass
-    Dim formID As FunctionFormID = FunctionFormID._frmFastAcqNew
+    Dim formID As Integer = FunctionFormID._frmFastAcqNew
     Dim DPA As New DlgProcessAnalysis
     Dim OnResule As New OnlineResult
     Public typeSort As String = "DESC"
@@ -25,9 +25,9 @@ Partial Public Class frmFastAcqNew : Inherits _inheritForm
     Dim errors As String = ""
 
     Dim ListColumn As String = ""
-    Dim GetFilters As String = ""
-    Dim F_UNITNAME As String = ""
-    Dim F_BUDGETNAME As String = ""
+    Friend Shared GetFilters As String = ""
+    Friend Shared F_UNITNAME As String = ""
+    Friend Shared F_BUDGETNAME As String = ""
     Dim F_PublisherName As String = ""
     Dim F_VendorName As String = ""
     Dim F_SuggestionPersonName As String = ""

@@ -50,7 +50,7 @@ Partial Public Class frmFastAcqNew
                     ' not the data.
                     ws.Cells(3, i).AutoFitColumns()
                     ws.Cells(3, i).Style.Fill.PatternType = ExcelFillStyle.Solid
-                    ws.Cells(3, i).Style.Fill.BackgroundColor.SetColor(Drawing.Color.Silver)
+                    ws.Cells(3, i).Style.Fill.BackgroundColor.SetColor(System.Drawing.Color.Silver)
                     i += 1
                 Next
                 ' One past the last header column: five listed columns give maxI = 6.

@@ -79,7 +79,7 @@ Partial Public Class FrmSelectAcq
     Dim ModeSearch As Boolean = False
     Dim check As Boolean = False
     Dim editmode As Boolean = False
-    Public WriteOnly Property [ParentPanel]() As Panel
+    Public WriteOnly Property [ParentPanel]() As Panel Implements BelsaVik.ItfAcquisition.ParentPanel
         Set(ByVal value As Panel)
             _parentPanel = value
         End Set
