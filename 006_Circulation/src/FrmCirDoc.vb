@@ -156,6 +156,11 @@ Partial Public Class FrmCirDoc
         Me.ReportViewer1.RefreshReport()
         Me.Text = getMessage("รายละเอียดการยืมทรัพยากร")
     End Sub
+    ''' <summary>The checkout list printed on the slip printer instead of shown.</summary>
+    Sub CheckoutListSLIP(ByVal docDT As DataTable)
+        Dim slip As New PrintSlip(PrintSlip.eReportName.checkoutlist, docDT)
+        slip.Print()
+    End Sub
     Sub LostDocument(ByVal docDT As DataTable)
         ' This is the only builder that reports a missing table to the user. An empty table still
         ' renders a report with no rows.

@@ -23,19 +23,17 @@ Partial Public Class FrmCirRDRequestInfo
             End If
 
             Try
-                Dim link As String = "https://chart.googleapis.com/chart?chs=150x150&cht=qr&choe=UTF-8&chl="
-
                 requestcode = dtrequest.Rows(0)("requestcode").ToString
-                Dim address As New Uri(link + requestcode)
 
-                Dim request As System.Net.WebClient = New System.Net.WebClient()
-
-                ' The QR image is saved under the request code in the Circulation folder, read
-                ' back into bytes and deleted once the row is built.
+                ' The QR image of the request code (150 x 150, UTF-8) is made here, saved under
+                ' the request code in the Circulation folder, read back into bytes and deleted
+                ' once the row is built.
                 qrpath = Application.StartupPath & "/Circulation/" & requestcode & ".png"
-                request.DownloadFile(address, qrpath)
-
-                request.Dispose()
+                Dim qr As New ZXing.BarcodeWriter With {.Format = ZXing.BarcodeFormat.QR_CODE,
+                    .Options = New ZXing.QrCode.QrCodeEncodingOptions With {.Width = 150, .Height = 150, .CharacterSet = "UTF-8"}}
+                Using qrimg As Bitmap = qr.Write(requestcode)
+                    qrimg.Save(qrpath, Imaging.ImageFormat.Png)
+                End Using
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
             End Try

@@ -177,7 +177,7 @@ Partial Public Class FrmCirReturn
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub chkpaycheckall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkpaycheckall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkpaycheckall.Click
         Dim checkStatus As Boolean = chkpaycheckall.Checked
 
         ' EndEdit commits a checkbox still in edit, so the loop compares against its new value.
@@ -219,7 +219,7 @@ Partial Public Class FrmCirReturn
 
     End Sub
 
-    Private Sub cboRowPerPage_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboRowPerPage_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboRowPerPage.SelectedIndexChanged
         ' The old page index may not exist at the new page size, so paging restarts at the first
         ' page.
         pageNo = 0
@@ -236,12 +236,12 @@ Partial Public Class FrmCirReturn
         ShowhistoryPage(pageNo)
     End Sub
 
-    Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
         pageNo += 1
         ShowhistoryPage(pageNo)
     End Sub
 
-    Private Sub btnLastPage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnLastPage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLastPage.Click
         ' Pages are zero-based, so the last page is pageCount - 1.
         pageNo = pageCount - 1
         ShowhistoryPage(pageNo)

@@ -330,7 +330,7 @@ Partial Public Class FrmCirReturn
         End If
     End Sub
 
-    Private Sub cmudisplayitem_Click(sender As Object, e As EventArgs)
+    Private Sub cmudisplayitem_Click(sender As Object, e As EventArgs) Handles cmudisplayitem.Click
         Dim FindItemid As String = ""
         Dim FindBibid As String = ""
         Try

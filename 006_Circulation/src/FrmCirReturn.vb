@@ -300,7 +300,7 @@ Partial Public Class FrmCirReturn
         MessageBox.Show(dgvReplayReturn.CurrentRow.Cells("ColReplayreturnBarcode").Value.ToString)
     End Sub
 
-    Private Sub mnuReplayreceipt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuReplayreceipt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuReplayreceipt.Click
         Dim rtTrans As DataTable
         ' One circulation id can have several finance rows. A receipt is reprinted for each row
         ' with a non-empty invoiceid, and the print result is not checked.
@@ -313,7 +313,7 @@ Partial Public Class FrmCirReturn
         Next
     End Sub
 
-    Private Sub mnuShowItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuShowItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuShowItem.Click
         Dim itemid, bibid As String
         itemid = "" : bibid = ""
         itemid = dgvReplayReturn.CurrentRow.Cells("ColReplayreturnitemid").Value.ToString
@@ -325,7 +325,7 @@ Partial Public Class FrmCirReturn
 
     End Sub
 
-    Private Sub munShowPatron_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub munShowPatron_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles munShowPatron.Click
         Dim PatronIid As String = dgvReplayReturn.CurrentRow.Cells("ColReplayreturnpatronid").Value.ToString
         ' Rows without a patron id open no profile.
         If PatronIid = "" Then Return

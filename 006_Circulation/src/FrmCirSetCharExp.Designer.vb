@@ -1,0 +1,64 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FrmCirSetCharExp
+    Inherits BelsaVik._inheritForm
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.btnSave = New System.Windows.Forms.Button()
+        Me.txtOtherChr = New System.Windows.Forms.TextBox()
+        Me.rbtTab = New System.Windows.Forms.RadioButton()
+        Me.rbtOther = New System.Windows.Forms.RadioButton()
+        Me.pnlBackground.SuspendLayout()
+        Me.SuspendLayout()
+        Me.pnlBackground.Controls.Add(Me.rbtOther)
+        Me.pnlBackground.Controls.Add(Me.rbtTab)
+        Me.pnlBackground.Controls.Add(Me.txtOtherChr)
+        Me.pnlBackground.Controls.Add(Me.btnSave)
+        Me.btnSave.Location = New System.Drawing.Point(81, 80)
+        Me.btnSave.Name = "btnSave"
+        Me.btnSave.Size = New System.Drawing.Size(75, 26)
+        Me.btnSave.TabIndex = 0
+        Me.btnSave.Text = "ตกลง"
+        Me.txtOtherChr.Location = New System.Drawing.Point(100, 41)
+        Me.txtOtherChr.Name = "txtOtherChr"
+        Me.txtOtherChr.Size = New System.Drawing.Size(39, 23)
+        Me.txtOtherChr.TabIndex = 4
+        Me.rbtTab.AutoSize = True
+        Me.rbtTab.Checked = True
+        Me.rbtTab.Location = New System.Drawing.Point(37, 16)
+        Me.rbtTab.Name = "rbtTab"
+        Me.rbtTab.TabIndex = 5
+        Me.rbtTab.TabStop = True
+        Me.rbtTab.Text = "แท็บ"
+        Me.rbtOther.AutoSize = True
+        Me.rbtOther.Location = New System.Drawing.Point(37, 42)
+        Me.rbtOther.Name = "rbtOther"
+        Me.rbtOther.TabIndex = 6
+        Me.rbtOther.Text = "อื่นๆ:"
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(246, 150)
+        Me.Font = New System.Drawing.Font("Tahoma", 9.75!)
+        Me.Name = "FrmCirSetCharExp"
+        Me.Text = "ตั้งค่าตัวคั่น"
+        Me.pnlBackground.ResumeLayout(False)
+        Me.pnlBackground.PerformLayout()
+        Me.ResumeLayout(False)
+    End Sub
+    Friend WithEvents btnSave As System.Windows.Forms.Button
+    Friend WithEvents txtOtherChr As System.Windows.Forms.TextBox
+    Friend WithEvents rbtOther As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtTab As System.Windows.Forms.RadioButton
+End Class
