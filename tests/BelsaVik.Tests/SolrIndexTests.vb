@@ -1,4 +1,3 @@
-Imports System.Threading
 Imports BelsaVik.Database
 
 ''' <summary>
@@ -36,15 +35,10 @@ Public Class SolrIndexTests
         Return New Net.WebClient().DownloadString(url).Contains("numFound=""1""")
     End Function
 
-    ''' <summary>
-    ''' Runs a step that reports its failures in a message box, which nothing closes here, on its own
-    ''' thread, so that a failure ends the test instead of holding it.
-    ''' </summary>
-    Private Shared Function Within(ByVal job As Func(Of Boolean)) As Boolean
+    ''' <summary>Runs a step of the job, which reports its failures in message boxes: none may show.</summary>
+    Private Shared Function Quietly(ByVal job As Func(Of Boolean)) As Boolean
         Dim result As Boolean
-        Dim t As New Thread(Sub() result = job()) With {.IsBackground = True}
-        t.Start()
-        Assert.True(t.Join(60000), "the step showed a message box")
+        Assert.Empty(TestSupport.Answering("OK", Sub() result = job()))
         Return result
     End Function
 
@@ -53,12 +47,12 @@ Public Class SolrIndexTests
         Dim bibid As String = AddBib()
         Dim index As New SolrIndex
         Assert.True(index.UseSolr)
-        Assert.True(Within(Function() index.CreateIndex(bibid, False)))
-        Assert.True(Within(Function() index.ExistBib(bibid)))
+        Assert.True(Quietly(Function() index.CreateIndex(bibid, False)))
+        Assert.True(Quietly(Function() index.ExistBib(bibid)))
         Assert.True(Found(bibid))
 
-        Assert.True(Within(Function() index.RemoveIndex(bibid, False)))
-        Assert.False(Within(Function() index.ExistBib(bibid)))
+        Assert.True(Quietly(Function() index.RemoveIndex(bibid, False)))
+        Assert.False(Quietly(Function() index.ExistBib(bibid)))
         Assert.False(Found(bibid))
     End Sub
 
