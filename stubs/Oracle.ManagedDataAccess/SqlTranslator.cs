@@ -36,7 +36,7 @@ namespace Oracle.ManagedDataAccess.Client
             s = InsertAll(s);
             s = UpdateView(s);
             s = Regex.Replace(s, @"\bfrom\s+dual\s+connect\s+by\s+level\s*<=\s*(.+?)\s*$",
-                "from (with recursive ora_level(level) as (select 1 from dual union all select level + 1 from ora_level where level < $1) select level from ora_level) dual", I);
+                "from (with recursive ora_level(level) as (select 1 from dual union all select level + 1 from ora_level where level < $1) select level from ora_level) ora_levels", I);
             s = Functions(s);
             return Unmask(s, literals);
         }
