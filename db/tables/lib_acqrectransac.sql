@@ -12,5 +12,7 @@ CREATE TABLE lib_acqrectransac (
     refunit VARCHAR2(255),
     transacdate VARCHAR2(30),
     transactime VARCHAR2(30),
-    unitid NUMBER
+    unitid NUMBER,
+    acqtransacid NUMBER,
+    reftransacid NUMBER
 );

@@ -26,5 +26,7 @@ CREATE TABLE lib_acqvendor (
     vdtel VARCHAR2(255),
     vdusername VARCHAR2(255),
     vdwebsite VARCHAR2(255),
-    vendorflag NUMBER
+    vendorflag NUMBER,
+    publishername VARCHAR2(255),
+    vendorname VARCHAR2(255)
 );

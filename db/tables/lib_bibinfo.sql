@@ -11,5 +11,6 @@ CREATE TABLE lib_bibinfo (
     publisher VARCHAR2(255),
     rdsst VARCHAR2(255),
     recid NUMBER,
-    title VARCHAR2(255)
+    title VARCHAR2(255),
+    callnumbersort VARCHAR2(255)
 );

@@ -10,5 +10,7 @@ CREATE TABLE lib_ciritemhold (
     itemid VARCHAR2(50),
     locationid NUMBER,
     queueno NUMBER,
-    userid NUMBER
+    userid NUMBER,
+    canceldate VARCHAR2(30),
+    officerid NUMBER
 );

@@ -3,5 +3,6 @@ CREATE TABLE lib_ciritemholdhistory (
     histime VARCHAR2(30),
     holdactid NUMBER,
     holdid NUMBER,
-    officerid NUMBER
+    officerid NUMBER,
+    note CLOB
 );

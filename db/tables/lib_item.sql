@@ -26,5 +26,6 @@ CREATE TABLE lib_item (
     publicnote CLOB,
     staffnote CLOB,
     unit VARCHAR2(255),
-    unitsort VARCHAR2(255)
+    unitsort VARCHAR2(255),
+    importnote CLOB
 );

@@ -1,3 +1,5 @@
 CREATE TABLE lib_nddlogisticcomp (
-    logisticcompname VARCHAR2(255)
+    logisticcompname VARCHAR2(255),
+    logisticcompid NUMBER,
+    trackinglink VARCHAR2(255)
 );

@@ -4,5 +4,7 @@ CREATE TABLE lib_nddpoint (
     pointid NUMBER,
     pointname VARCHAR2(255),
     status NUMBER,
-    statusid NUMBER
+    statusid NUMBER,
+    mappath VARCHAR2(255),
+    pointtype NUMBER
 );

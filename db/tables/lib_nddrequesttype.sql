@@ -3,5 +3,7 @@ CREATE TABLE lib_nddrequesttype (
     ddreqtype VARCHAR2(255),
     ddreqtypeid NUMBER,
     maxtotalcost NUMBER,
-    statusid NUMBER
+    statusid NUMBER,
+    ddagreement VARCHAR2(255),
+    file VARCHAR2(255)
 );

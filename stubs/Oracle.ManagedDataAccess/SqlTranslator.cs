@@ -37,7 +37,11 @@ namespace Oracle.ManagedDataAccess.Client
             s = UpdateView(s);
             s = Regex.Replace(s, @"\bfrom\s+dual\s+connect\s+by\s+level\s*<=\s*(.+?)\s*$",
                 "from (with recursive ora_level(level) as (select 1 from dual union all select level + 1 from ora_level where level < $1) select level from ora_level) ora_levels", I);
+            // Oracle's recursive subquery factoring names its columns and needs no RECURSIVE.
+            s = Regex.Replace(s, @"\bwith\s+(?!recursive\b)(\w+)\s*\(", "with recursive $1(", I);
             s = Functions(s);
+            // n + TRUNC(date): days added to a date, the number first.
+            s = Regex.Replace(s, @"([\w.]+)\s*\+\s*(ora_trunc_date\((?:[^()]|\([^()]*\))*\))", "$2 + interval ($1) day", I);
             return Unmask(s, literals);
         }
 
@@ -99,7 +103,7 @@ namespace Oracle.ManagedDataAccess.Client
         }
 
         private static readonly Regex Call = new Regex(
-            @"\b(to_char|to_date|to_timestamp|to_number|to_clob|nlssort|listagg|dbms_lob\s*\.\s*substr|regexp_like|next_day|instr|regexp_substr|regexp_replace)\s*\(|\b(systimestamp|sysdate)\b", I);
+            @"\b(to_char|to_date|to_timestamp|to_number|to_clob|nlssort|listagg|dbms_lob\s*\.\s*substr|regexp_like|next_day|instr|regexp_substr|regexp_replace|trunc)\s*\(|\b(systimestamp|sysdate)\b", I);
 
         /// <summary>Rewrites the Oracle function calls, inner calls first, and date + n.</summary>
         private static string Functions(string s)
@@ -119,7 +123,8 @@ namespace Oracle.ManagedDataAccess.Client
                     int close = Close(s, pos - 1);
                     var a = Args(s.Substring(pos, close - pos)).Select(Functions).ToList();
                     pos = close + 1;
-                    isDate = name == "to_date" || name == "to_timestamp" || name == "next_day";
+                    bool dateArg = Regex.IsMatch(a[0], @"^(sysdate|current_timestamp|to_date|next_day|ora_trunc_date)\b", I);
+                    isDate = name == "to_date" || name == "to_timestamp" || name == "next_day" || (name == "trunc" && dateArg);
                     switch (name)
                     {
                         case "to_char": call = "ora_to_char(" + Pad(a, 3) + ")"; break;
@@ -129,6 +134,7 @@ namespace Oracle.ManagedDataAccess.Client
                         case "dbms_lob.substr": call = "substr(" + a[0] + ", " + (a.Count > 2 ? a[2] : "1") + ", " + a[1] + ")"; break;
                         case "regexp_like": call = "(" + a[0] + " regexp " + a[1] + ")"; break;
                         case "next_day": call = "next_day(" + Pad(a, 2) + ")"; break;
+                        case "trunc": call = dateArg ? "ora_trunc_date(" + Pad(a, 2) + ")" : "truncate(" + a[0] + ", " + (a.Count > 1 ? a[1] : "0") + ")"; break;
                         case "instr": call = a.Count > 2 ? "locate(" + a[1] + ", " + a[0] + ", " + a[2] + ")" : "instr(" + Pad(a, 2) + ")"; break;
                         case "regexp_substr":
                             call = a.Count > 2 ? "ora_regexp_substr(" + string.Join(", ", a.Take(2).Concat(new[] { a[2], a.Count > 3 ? a[3] : "1" })) + ")" : "regexp_substr(" + Pad(a, 2) + ")";

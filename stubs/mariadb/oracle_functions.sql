@@ -210,3 +210,16 @@ SELECT UPPER(table_name) AS table_name, UPPER(column_name) AS column_name,
        CASE WHEN data_type = 'varchar' THEN character_maximum_length ELSE 0 END AS char_length
 FROM information_schema.columns WHERE table_schema = DATABASE()
 /
+
+-- TRUNC(date [, format]): the date cut to its day, week (D, from Sunday), month or year.
+CREATE OR REPLACE FUNCTION ora_trunc_date(d DATETIME, fmt VARCHAR2) RETURN DATETIME
+DETERMINISTIC AS
+  f VARCHAR2(10) := UPPER(NVL(fmt, 'DD'));
+BEGIN
+  IF f IN ('D', 'DY', 'DAY') THEN RETURN CAST(d AS DATE) - INTERVAL (DAYOFWEEK(d) - 1) DAY;
+  ELSIF f IN ('MM', 'MON', 'MONTH') THEN RETURN CAST(DATE_FORMAT(d, '%Y-%m-01') AS DATE);
+  ELSIF f IN ('Y', 'YY', 'YYYY', 'YEAR') THEN RETURN CAST(DATE_FORMAT(d, '%Y-01-01') AS DATE);
+  END IF;
+  RETURN CAST(d AS DATE);
+END;
+/

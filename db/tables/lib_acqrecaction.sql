@@ -1,0 +1,4 @@
+CREATE TABLE lib_acqrecaction (
+    actid NUMBER,
+    action VARCHAR2(255)
+);

@@ -1,0 +1,4 @@
+CREATE TABLE lib_acqrecmergemaster (
+    acqrecid NUMBER,
+    bibid VARCHAR2(50)
+);

@@ -1,0 +1,4 @@
+CREATE TABLE lib_acqrecprio (
+    prioid NUMBER,
+    priority VARCHAR2(255)
+);

@@ -1,0 +1,6 @@
+CREATE TABLE lib_acqrecprocess (
+    activestatus NUMBER,
+    orderid NUMBER,
+    processid NUMBER,
+    processname VARCHAR2(255)
+);

@@ -1,0 +1,4 @@
+CREATE TABLE lib_acqrecsource (
+    acqrecsource VARCHAR2(255),
+    acqrecsourceid NUMBER
+);

@@ -1,0 +1,4 @@
+CREATE TABLE lib_acqrecstatus (
+    acqrecstatus NUMBER,
+    acqrecstatusid NUMBER
+);

@@ -1,0 +1,4 @@
+CREATE TABLE lib_bibstatus (
+    bibstatusid NUMBER,
+    bibstatusname VARCHAR2(255)
+);

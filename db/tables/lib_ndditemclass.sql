@@ -1,0 +1,6 @@
+CREATE TABLE lib_ndditemclass (
+    copyflag NUMBER,
+    fileflag NUMBER,
+    itemclassid NUMBER,
+    realitemflag NUMBER
+);

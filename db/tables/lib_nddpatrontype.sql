@@ -1,0 +1,3 @@
+CREATE TABLE lib_nddpatrontype (
+    patrontypeid NUMBER
+);
