@@ -94,3 +94,6 @@ insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorde
 insert into lib_parameter (`key`, value) values ('maxclient', '10');
 insert into lib_parameter (`key`, value) values ('subfieldcode', '$');
 insert into lib_progpart (partname, partvalue) values ('maexpiredate', '25670930');
+-- The sequences of the tables above start past the ids taken here.
+select lib_ptofficer_seq.nextval from dual;
+select lib_prefix_seq.nextval from dual;

@@ -14,3 +14,4 @@ CREATE TABLE lib_ciritemhold (
     canceldate VARCHAR2(30),
     officerid NUMBER
 );
+CREATE SEQUENCE lib_ciritemhold_seq;

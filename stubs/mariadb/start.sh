@@ -52,5 +52,5 @@ if [ "${ELVERIX_DB_RELOAD:-0}" = 1 ] || [ -z "$(sql -N -e "select 1 from informa
         cat "$repo"/db/tables/*.sql
         routines "$repo"/db/routines/*.sql
         cat "$repo"/db/seed/*.sql
-    } | sql --default-character-set=utf8mb4
+    } | sql --default-character-set=utf8mb4 >/dev/null
 fi
