@@ -39,6 +39,9 @@ namespace Oracle.ManagedDataAccess.Client
                 "from (with recursive ora_level(level) as (select 1 from dual union all select level + 1 from ora_level where level < $1) select level from ora_level) ora_levels", I);
             // Oracle's recursive subquery factoring names its columns and needs no RECURSIVE.
             s = Regex.Replace(s, @"\bwith\s+(?!recursive\b)(\w+)\s*\(", "with recursive $1(", I);
+            // EXTRACT(DAY|HOUR FROM t1 - t2) of two timestamps: the parts of the interval between them.
+            s = Regex.Replace(s, @"\bextract\s*\(\s*day\s+from\s+([\w.]+)\s*-\s*([\w.]+)\s*\)", "truncate(timestampdiff(second, $2, $1) / 86400, 0)", I);
+            s = Regex.Replace(s, @"\bextract\s*\(\s*hour\s+from\s+([\w.]+)\s*-\s*([\w.]+)\s*\)", "truncate(mod(timestampdiff(second, $2, $1), 86400) / 3600, 0)", I);
             s = Functions(s);
             // n + TRUNC(date): days added to a date, the number first.
             s = Regex.Replace(s, @"([\w.]+)\s*\+\s*(ora_trunc_date\((?:[^()]|\([^()]*\))*\))", "$2 + interval ($1) day", I);

@@ -136,6 +136,10 @@ BEGIN
   f := REPLACE(REPLACE(REPLACE(REPLACE(f, 'MONTH', '%M'), 'MON', '%b'), 'MM', '%m'), 'DD', '%d');
   f := REPLACE(REPLACE(REPLACE(REPLACE(f, 'SS', '%s'), 'FF', '%f'), 'AM', '%p'), 'PM', '%p');
   d := STR_TO_DATE(v, f);
+  IF d IS NULL THEN
+    -- As Oracle does, let the format's punctuation go unmatched ('HH24:MI:SS' reads '000000').
+    d := STR_TO_DATE(REGEXP_REPLACE(v, '[^0-9A-Za-z]', ''), REGEXP_REPLACE(f, '[^%0-9A-Za-z]', ''));
+  END IF;
   IF UPPER(nls) LIKE '%THAI BUDDHA%' THEN d := d - INTERVAL 543 YEAR; END IF;
   RETURN d;
 END;
