@@ -35,6 +35,7 @@ namespace Oracle.ManagedDataAccess.Client
             s = Merge(s);
             s = InsertAll(s);
             s = UpdateView(s);
+            s = FullJoin(s);
             s = Regex.Replace(s, @"\bfrom\s+dual\s+connect\s+by\s+level\s*<=\s*(.+?)\s*$",
                 "from (with recursive ora_level(level) as (select 1 from dual union all select level + 1 from ora_level where level < $1) select level from ora_level) ora_levels", I);
             // Oracle's recursive subquery factoring names its columns and needs no RECURSIVE.
@@ -103,6 +104,25 @@ namespace Oracle.ManagedDataAccess.Client
             string set = Regex.Replace(m.Groups[5].Value, @"\b" + m.Groups[4].Value + @"\.(\w+)", c =>
                 cols.TryGetValue(c.Groups[1].Value, out string col) ? col : all + "." + c.Groups[1].Value, I);
             return "update " + m.Groups[2].Value + " set " + set + (m.Groups[3].Success ? " where " + m.Groups[3].Value : "");
+        }
+
+        private const string Item = @"(\((?>[^()]+|\((?<d>)|\)(?<-d>))*(?(d)(?!))\)|\w+)\s+(\w+)";
+
+        /// <summary>
+        /// X a FULL OUTER JOIN Y b ON a.k = b.j: both sides left-joined to the keys either side has,
+        /// so the aliases, WHERE and GROUP BY stay as written (SELECT * keeps to a.* and b.*).
+        /// </summary>
+        private static string FullJoin(string s)
+        {
+            var m = Regex.Match(s, Item + @"\s+full\s+(?:outer\s+)?join\s+" + Item + @"\s+on\s*\(?\s*(\w+)\.(\w+)\s*=\s*(\w+)\.(\w+)\s*\)?", I);
+            if (!m.Success) return s;
+            string x = m.Groups[1].Value, a = m.Groups[2].Value, y = m.Groups[3].Value, b = m.Groups[4].Value;
+            bool aFirst = string.Equals(m.Groups[5].Value, a, System.StringComparison.OrdinalIgnoreCase);
+            string ka = aFirst ? m.Groups[6].Value : m.Groups[8].Value, kb = aFirst ? m.Groups[8].Value : m.Groups[6].Value;
+            string join = "(select " + a + "." + ka + " as ora_key from " + x + " " + a + " union select " + b + "." + kb + " from " + y + " " + b +
+                ") ora_full left join " + x + " " + a + " on " + a + "." + ka + " = ora_full.ora_key left join " + y + " " + b + " on " + b + "." + kb + " = ora_full.ora_key ";
+            string before = Regex.Replace(s.Substring(0, m.Index), @"\bselect\s+\*\s+from\s*$", "select " + a + ".*, " + b + ".* from ", I);
+            return FullJoin(before + join + s.Substring(m.Index + m.Length));
         }
 
         private static readonly Regex Call = new Regex(
