@@ -1,8 +1,10 @@
 // Part of the ODP.NET stand-in: turns the Oracle SQL the program sends into SQL that MariaDB in
 // sql_mode=ORACLE runs. Bind placeholders (:name or :1) become MySqlConnector parameters @pN; the
-// forms MariaDB can't parse are rewritten here (RETURNING ... INTO, MERGE INTO ... USING dual,
-// INSERT ALL, LISTAGG ... WITHIN GROUP, CONNECT BY LEVEL, date + n, dbms_lob.substr, SYSTIMESTAMP),
-// and Oracle functions go to the stored functions of stubs/mariadb/oracle_functions.sql.
+// forms MariaDB can't parse or reads otherwise are rewritten here (RETURNING ... INTO, MERGE INTO
+// ... USING dual, INSERT ALL, UPDATE of an inline view, FULL OUTER JOIN, CONNECT BY LEVEL, recursive
+// WITH, LISTAGG ... WITHIN GROUP, date + n, EXTRACT from t1 - t2, DELETE without FROM, names MariaDB
+// reserves), and Oracle functions go to MariaDB's or to the stored functions of
+// stubs/mariadb/oracle_functions.sql.
 using System.Collections.Generic;
 using System.Linq;
 using System.Text;
@@ -13,6 +15,9 @@ namespace Oracle.ManagedDataAccess.Client
     internal static class SqlTranslator
     {
         private const RegexOptions I = RegexOptions.IgnoreCase | RegexOptions.Singleline;
+
+        // Room for every pattern below in the parsed-pattern cache, so none is parsed anew per command.
+        static SqlTranslator() => Regex.CacheSize = 64;
 
         /// <summary>
         /// The MariaDB text of an Oracle statement. binds gets the placeholder names in order of
