@@ -3,7 +3,7 @@ CREATE TABLE lib_authaccessory (
     accid NUMBER,
     accindc1 VARCHAR2(255),
     accindc2 VARCHAR2(255),
-    acclinenum VARCHAR2(255),
+    acclinenum NUMBER,
     acctag VARCHAR2(255),
     authid VARCHAR2(50)
 );

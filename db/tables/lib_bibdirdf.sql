@@ -5,7 +5,7 @@ CREATE TABLE lib_bibdirdf (
     data CLOB,
     indicator1 VARCHAR2(255),
     indicator2 VARCHAR2(255),
-    linenumber VARCHAR2(255),
+    linenumber NUMBER,
     subfield CLOB,
     tagid VARCHAR2(50)
 );

@@ -4,7 +4,7 @@ CREATE TABLE lib_template (
     locationid NUMBER,
     ownerid VARCHAR2(50),
     shared VARCHAR2(255),
-    templateid VARCHAR2(50),
+    templateid NUMBER,
     templatename VARCHAR2(255),
     templatetype VARCHAR2(255),
     timeact VARCHAR2(30)
