@@ -32,13 +32,14 @@ if ! sql -e "select 1" >/dev/null 2>&1; then
         </dev/null >/dev/null 2>&1 9>&- &)
     for _ in $(seq 60); do sql -e "select 1" >/dev/null 2>&1 && break; sleep 0.5; done
     sql -e "select 1" >/dev/null || { tail -20 "$dir/error.log" >&2; exit 1; }
-    # The account DbExecute logs in with: user dbalib, the password FrmLogin holds for a normal service,
-    # or the one that the index services' own DbExecute copies hold (IndexApp, IndexSolr, IndexZ39).
-    pw="mysql_native_password USING PASSWORD('<DB_PASSWORD>')"
-    for p in '<db-password>' 'YOUR_PASSWORD_2' '<password>'; do pw="$pw OR mysql_native_password USING PASSWORD('$p')"; done
+    # The account the program logs in with: user dbalib and the password literal each of its
+    # connection strings holds for a normal service (FrmLogin's DbExecute; IndexApp, IndexSolr and
+    # IndexZ39 have their own).
+    auth="mysql_native_password USING PASSWORD('<DB_PASSWORD>')"
+    for pw in '<db-password>' 'YOUR_PASSWORD_2' '<password>'; do auth="$auth OR mysql_native_password USING PASSWORD('$pw')"; done
     sql -e "DROP USER IF EXISTS ''@'localhost', ''@'$(hostname)';
-        CREATE USER IF NOT EXISTS 'dbalib'@'%' IDENTIFIED VIA $pw;
-        CREATE USER IF NOT EXISTS 'dbalib'@'localhost' IDENTIFIED VIA $pw;
+        CREATE OR REPLACE USER 'dbalib'@'%' IDENTIFIED VIA $auth;
+        CREATE OR REPLACE USER 'dbalib'@'localhost' IDENTIFIED VIA $auth;
         GRANT ALL ON \`wulibph4%\`.* TO 'dbalib'@'%';
         GRANT ALL ON \`wulibph4%\`.* TO 'dbalib'@'localhost';"
 fi
