@@ -18,7 +18,7 @@ Public Class Worksheet2Marc
     Private data As String
     Private dir As String
     Private previous As Integer = 0
-    Private SubfieldCode As String = SubfieldCode
+    Private SubfieldCode As String = Library.LibConfig.SubfieldCode
     Public Sub New(ByVal leader As String)
         factory = MarcFactory.newInstance()
         MarcRec = factory.newRecord
