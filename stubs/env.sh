@@ -2,6 +2,10 @@
 # A display for WinForms (Xvfb), backslash paths as the code writes them (MONO_IOMAP), the Windows
 # DLL stand-ins.
 export MONO_IOMAP=all
+# The regional settings of the Thai Windows the program was written for: the current culture th-TH,
+# whose Thai Buddhist calendar and d/M/yyyy reading the code relies on when it turns the server's
+# Buddhist-era yyyyMMdd dates into dates (CDate of to_ShortDate, ParseExact with CurrentCulture).
+export LANG=th_TH.UTF-8
 # The WinForms WebBrowser's engine: stubs/mono-webkit (out/mono-webkit.dll), which Mono loads for "webkit".
 export MONO_BROWSER_ENGINE=webkit
 # The Windows DLL stand-ins (libuser32.so, libwininet.so) in out/, for the modules in its sub-folders.
