@@ -1,0 +1,111 @@
+-- Circulation (006): the switches and codes its screens read, the loan, fine and hold rules of the
+-- seeded location, a second branch for transits, opening hours, mail templates, and a few patrons
+-- and items to lend. Dates are Buddhist-era yyyyMMdd, times HHmmss, as the program writes them.
+insert ignore into lib_parameter (`key`, value) values ('CirPartDD', 'TRUE');
+insert ignore into lib_parameter (`key`, value) values ('CirPartRD', 'TRUE');
+insert ignore into lib_parameter (`key`, value) values ('CirPartDeposit', 'FALSE');
+insert ignore into lib_parameter (`key`, value) values ('CirPartInsure', 'FALSE');
+insert ignore into lib_parameter (`key`, value) values ('CirPartMailLocation', 'FALSE');
+insert ignore into lib_parameter (`key`, value) values ('ShowPatronBefore', 'TRUE');
+insert ignore into lib_parameter (`key`, value) values ('ReturnItemStatus', '6');
+insert ignore into lib_parameter (`key`, value) values ('PayFineType', '0');
+insert ignore into lib_parameter (`key`, value) values ('RENEWDUEDATE', 'FALSE');
+insert ignore into lib_parameter (`key`, value) values ('Showpic', 'FALSE');
+insert ignore into lib_parameter (`key`, value) values ('grpsumcir', 'FALSE');
+insert ignore into lib_parameter (`key`, value) values ('FineHolidaybyItemLoc', 'FALSE');
+insert ignore into lib_parameter (`key`, value) values ('CirRDCounterPriority', 'FALSE');
+insert ignore into lib_parameter (`key`, value) values ('CirRDroundcount', '1');
+insert ignore into lib_parameter (`key`, value) values ('ddtimeelapsed', '1');
+insert ignore into lib_parameter (`key`, value) values ('InsurePercent', '0');
+insert ignore into lib_parameter (`key`, value) values ('InsureType', '0');
+insert ignore into lib_parameter (`key`, value) values ('ORGCODE', 'ELVERIX');
+
+insert into lib_location (locationid, locationinitial, locationnamethai, locationnameeng, locationstatus, locationtel, lostday)
+  select 2, 'BR', 'ห้องสมุดสาขา', 'Branch Library', 1, '02-000-0002', '14' from dual where not exists (select 1 from lib_location where locationid = 2);
+insert into lib_returnpolicy (locationid, returnfrom) values (1, 2);
+insert into lib_returnpolicy (locationid, returnfrom) values (2, 1);
+insert into lib_locationpolicy (dayofweek, locationid, holflag, timeopen, timeclose, timeopenrcheckout, timeclosercheckout, timeopenrcheckin, timeclosercheckin)
+  select d.n, l.locationid, 0, '000000', '235959', '000000', '235959', '000000', '235959'
+  from (select 0 n from dual union all select 1 from dual union all select 2 from dual union all select 3 from dual
+        union all select 4 from dual union all select 5 from dual union all select 6 from dual) d, (select 1 locationid from dual union all select 2 from dual) l;
+
+insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 1, 'Available', 'ปกติ', 1 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 1);
+insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 2, 'Checked out', 'ยืมออก', 0 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 2);
+insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 3, 'Lost', 'หาย', 0 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 3);
+insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 5, 'On hold shelf', 'รอผู้จองมารับ', 0 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 5);
+insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 6, 'Just returned', 'รอขึ้นชั้น', 1 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 6);
+insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 7, 'Returning to its branch', 'ส่งคืนสาขา', 0 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 7);
+insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 8, 'Sent for a hold', 'ส่งให้ผู้จอง', 0 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 8);
+insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 9, 'Sent for a request', 'ส่งให้ผู้ขอยืม', 0 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 9);
+insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 10, 'Waiting to return to its branch', 'รอส่งคืนสาขา', 0 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 10);
+insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 11, 'Waiting to send for a hold', 'รอส่งให้ผู้จอง', 0 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 11);
+insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 12, 'Waiting to send for a request', 'รอส่งให้ผู้ขอยืม', 0 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 12);
+insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 26, 'On hold shelf at another branch', 'รอผู้จองมารับ (ต่างสาขา)', 0 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 26);
+insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 27, 'Requested for delivery', 'รอจัดส่ง', 1 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 27);
+insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 29, 'Waiting for the requester', 'รอผู้ขอยืมมารับ', 0 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 29);
+insert into lib_ciritemholdstatus (holdstatus, statusnamethai, statusnameeng) select 0, 'รอดำเนินการ', 'Waiting' from dual where not exists (select 1 from lib_ciritemholdstatus where holdstatus = 0);
+insert into lib_ciritemholdstatus (holdstatus, statusnamethai, statusnameeng) select 1, 'แจ้งผู้จองแล้ว', 'Ready for pickup' from dual where not exists (select 1 from lib_ciritemholdstatus where holdstatus = 1);
+insert into lib_ciritemholdstatus (holdstatus, statusnamethai, statusnameeng) select 2, 'รับแล้ว', 'Picked up' from dual where not exists (select 1 from lib_ciritemholdstatus where holdstatus = 2);
+insert into lib_ciritemholdstatus (holdstatus, statusnamethai, statusnameeng) select 3, 'ยกเลิก', 'Cancelled' from dual where not exists (select 1 from lib_ciritemholdstatus where holdstatus = 3);
+insert into lib_ciritemholdstatus (holdstatus, statusnamethai, statusnameeng) select 4, 'หมดอายุ', 'Expired' from dual where not exists (select 1 from lib_ciritemholdstatus where holdstatus = 4);
+insert into lib_ciritemholdstatus (holdstatus, statusnamethai, statusnameeng) select 5, 'แก้ไขคิว', 'Queue changed' from dual where not exists (select 1 from lib_ciritemholdstatus where holdstatus = 5);
+insert into lib_cirreturntype (cirtypeid, cirtypename) select 1, 'คืนปกติ' from dual where not exists (select 1 from lib_cirreturntype where cirtypeid = 1);
+insert into lib_cirreturntype (cirtypeid, cirtypename) select 2, 'คืนผ่าน Book drop' from dual where not exists (select 1 from lib_cirreturntype where cirtypeid = 2);
+insert into lib_cirreturntype (cirtypeid, cirtypename) select 3, 'ยืมออฟไลน์' from dual where not exists (select 1 from lib_cirreturntype where cirtypeid = 3);
+insert into lib_cirreturntype (cirtypeid, cirtypename) select 4, 'แจ้งหาย' from dual where not exists (select 1 from lib_cirreturntype where cirtypeid = 4);
+insert into lib_cirpaymenttype (cpid, cpname, cpdesc, cpstatus, cpdelflag) select 1, 'เงินสด', 'Cash', '1', '0' from dual where not exists (select 1 from lib_cirpaymenttype where cpid = 1);
+insert into lib_cirpaymenttype (cpid, cpname, cpdesc, cpstatus, cpdelflag) select 2, 'เงินประกัน', 'Deposit', '1', '0' from dual where not exists (select 1 from lib_cirpaymenttype where cpid = 2);
+insert into lib_cirpaymenttype (cpid, cpname, cpdesc, cpstatus, cpdelflag) select 3, 'โอนเงิน', 'Transfer', '1', '0' from dual where not exists (select 1 from lib_cirpaymenttype where cpid = 3);
+insert into lib_cirfintype (cirfintypeid, cirfintypename) select 1, 'ค่าปรับเกินกำหนดส่ง' from dual where not exists (select 1 from lib_cirfintype where cirfintypeid = 1);
+insert into lib_cirfintype (cirfintypeid, cirfintypename) select 2, 'ค่าปรับทรัพยากรหาย' from dual where not exists (select 1 from lib_cirfintype where cirfintypeid = 2);
+insert into lib_cirtransactype (cirtransactypeid, cirtransacname) select 0, 'ค่าปรับ' from dual where not exists (select 1 from lib_cirtransactype where cirtransactypeid = 0);
+insert into lib_cirtransactype (cirtransactypeid, cirtransacname) select 1, 'จ่าย' from dual where not exists (select 1 from lib_cirtransactype where cirtransactypeid = 1);
+insert into lib_cirtransactype (cirtransactypeid, cirtransacname) select 2, 'ลดหย่อน' from dual where not exists (select 1 from lib_cirtransactype where cirtransactypeid = 2);
+insert into lib_cirtransactype (cirtransactypeid, cirtransacname) select 3, 'ยกเว้น' from dual where not exists (select 1 from lib_cirtransactype where cirtransactypeid = 3);
+insert into lib_cirtransactype (cirtransactypeid, cirtransacname) select 4, 'ยกเลิกการจ่าย' from dual where not exists (select 1 from lib_cirtransactype where cirtransactypeid = 4);
+insert into lib_cirtransactype (cirtransactypeid, cirtransacname) select 5, 'จ่ายอื่นๆ' from dual where not exists (select 1 from lib_cirtransactype where cirtransactypeid = 5);
+insert into lib_cirtransactype (cirtransactypeid, cirtransacname) select 6, 'ยกเลิกค่าปรับ' from dual where not exists (select 1 from lib_cirtransactype where cirtransactypeid = 6);
+
+insert into lib_sendmailtype (mailtypeid, mailtypename, moduleid) select 1, 'แจ้งให้มารับทรัพยากร', 3 from dual where not exists (select 1 from lib_sendmailtype where mailtypeid = 1);
+insert into lib_sendmailtype (mailtypeid, mailtypename, moduleid) select 2, 'แจ้งเตือนค้างส่ง', 3 from dual where not exists (select 1 from lib_sendmailtype where mailtypeid = 2);
+insert into lib_sendmailtype (mailtypeid, mailtypename, moduleid) select 7, 'แจ้งเตือนค่าปรับค้างจ่าย', 3 from dual where not exists (select 1 from lib_sendmailtype where mailtypeid = 7);
+insert into lib_sendmailtype (mailtypeid, mailtypename, moduleid) select 8, 'แจ้งเตือนทรัพยากรหาย', 3 from dual where not exists (select 1 from lib_sendmailtype where mailtypeid = 8);
+insert into lib_sendmailtype (mailtypeid, mailtypename, moduleid) select 10, 'ยกเลิกการขอยืม', 3 from dual where not exists (select 1 from lib_sendmailtype where mailtypeid = 10);
+insert into lib_sendmail (mailid, mailtypeid, locationid, mailfrom, subject, "body", footnote) values (1, 1, 1, 'library@elverix.local', 'ทรัพยากรที่จองพร้อมให้รับ', 'เรียน PatronName<br>ItemName พร้อมให้รับที่ GetbookatLocationName ภายในวันที่ getbookDate', '<br>โทร LocationTel');
+insert into lib_sendmail (mailid, mailtypeid, locationid, mailfrom, subject, "body", footnote) values (2, 2, 1, 'library@elverix.local', 'แจ้งเตือนทรัพยากรค้างส่ง', 'เรียน PatronName<br>ทรัพยากรต่อไปนี้เกินกำหนดส่ง day วัน:ItemName', '<br>โทร LocationTel');
+insert into lib_sendmail (mailid, mailtypeid, locationid, mailfrom, subject, "body", footnote) values (7, 7, 1, 'library@elverix.local', 'แจ้งเตือนค่าปรับค้างจ่าย', 'เรียน PatronName<br>ค่าปรับค้างจ่าย ItemFine บาท สำหรับ:ItemName', '<br>โทร LocationTel');
+insert into lib_sendmail (mailid, mailtypeid, locationid, mailfrom, subject, "body", footnote) values (8, 8, 1, 'library@elverix.local', 'แจ้งเตือนทรัพยากรหาย', 'เรียน PatronName<br>โปรดติดต่อห้องสมุดเรื่องทรัพยากรที่แจ้งหาย:ItemName', '<br>โทร LocationTel');
+insert into lib_sendmail (mailid, mailtypeid, locationid, mailfrom, subject, "body", footnote) values (10, 10, 1, 'library@elverix.local', 'ยกเลิกการขอยืม', 'เรียน PatronName<br>การขอยืม ItemName ถูกยกเลิก: Note', '<br>โทร LocationTel');
+
+insert into lib_ptuserstatus (statusid, statusthainame, statusengname) select 1, 'ปกติ', 'Normal' from dual where not exists (select 1 from lib_ptuserstatus where statusid = 1);
+insert into lib_pttype (pttypeid, pttypenamethai, pttypenameeng, pttypestatus, ptgid) select 1, 'นักศึกษา', 'Student', '1', 2 from dual where not exists (select 1 from lib_pttype where pttypeid = 1);
+insert into lib_itemclass (itemclassid, itemclassname, holdflag, spccirtype, cirmaxdaycheckout, grpid) select 1, 'หนังสือ', 1, 0, 30, 0 from dual where not exists (select 1 from lib_itemclass where itemclassid = 1);
+insert into lib_itemclass (itemclassid, itemclassname, holdflag, spccirtype, cirmaxdaycheckout, grpid) select 2, 'หนังสือสำรอง', 0, 1, 1, 0 from dual where not exists (select 1 from lib_itemclass where itemclassid = 2);
+insert into lib_collection (collectionid, collectionname, collectioninitial) select 1, 'ทั่วไป', 'GEN' from dual where not exists (select 1 from lib_collection where collectionid = 1);
+insert into lib_ptdefinition (pttypeid, locationid, finestatus, gracestatus, holdday, requestday, maxbibhold, maxfineblock, maxrfineblock, insurestatus)
+  select 1, l.locationid, 1, 0, 3, 3, 3, 100, 100, 0 from (select 1 locationid from dual union all select 2 from dual) l;
+insert into lib_ptpolicy (pttypeid, locationid, itemclassid, maxoccup, maxrenewalborrowing, maxdayblock, renewdaybeforedue, cirperiod, cirperiodtype, fine, maxfine, grace, maxfinegrace, maxhold, maxrepeatitemhold, defaultduedate)
+  select 1, l.locationid, c.itemclassid, 5, 2, 30, 0, decode(c.itemclassid, 2, 3, 7), decode(c.itemclassid, 2, 1, 0), 5, 100, 0, 0, 3, 1, '0'
+  from (select 1 locationid from dual union all select 2 from dual) l, (select 1 itemclassid from dual union all select 2 from dual) c;
+insert into lib_itemclassfinetype (itemclassid, locationid, finetype) select c.itemclassid, l.locationid, decode(c.itemclassid, 2, 1, 0) from (select 1 locationid from dual union all select 2 from dual) l, (select 1 itemclassid from dual union all select 2 from dual) c;
+insert into lib_checkblock (blockid, locationid, pttypeid, overrideflag)
+  select b.n, 1, 1, 1 from (select 1 n from dual union all select 2 from dual union all select 3 from dual union all select 4 from dual union all select 5 from dual union all select 6 from dual) b;
+
+insert into lib_bibinfo (bibid, title, author, lang, bibstatusid, publisher, pubbeyear, edition) values ('6001', 'ประวัติศาสตร์ไทย', 'สมศักดิ์ ศรีสยาม', 'tha', 1, 'สำนักพิมพ์ห้องสมุด', '2560', '1');
+insert into lib_bibinfo (bibid, title, author, lang, bibstatusid, publisher, pubbeyear, edition) values ('6002', 'Introduction to Algorithms', 'Cormen, Thomas H.', 'eng', 1, 'MIT Press', '2552', '3');
+insert into lib_bibinfo (bibid, title, author, lang, bibstatusid, publisher, pubbeyear, edition) values ('6003', 'Library Science Handbook', 'Jones, Ann', 'eng', 1, 'ALA', '2558', '2');
+insert into lib_item (itemid, barcode, bibid, callno, itemclassid, collectionid, itemstatusid, locationid, currentlocationid, controlstatus, price, copy, cirperiodflag, countcheckout)
+  select '6001-1', 'CIR0001', '6001', 'DS571 ส45', 1, 1, 1, 1, 1, 1, 350, 1, 0, 0 from dual
+  union all select '6001-2', 'CIR0002', '6001', 'DS571 ส45', 1, 1, 1, 1, 1, 1, 350, 2, 0, 0 from dual
+  union all select '6002-1', 'CIR0003', '6002', 'QA76.6 C67', 1, 1, 1, 1, 1, 1, 2500, 1, 0, 0 from dual
+  union all select '6002-2', 'CIR0004', '6002', 'QA76.6 C67', 2, 1, 1, 1, 1, 1, 2500, 2, 0, 0 from dual
+  union all select '6003-1', 'CIR0005', '6003', 'Z665 J66', 1, 1, 1, 1, 1, 1, 900, 1, 0, 0 from dual
+  union all select '6003-2', 'CIR0006', '6003', 'Z665 J66', 1, 1, 1, 2, 2, 1, 900, 2, 0, 0 from dual;
+
+insert into lib_ptmember (memberid, prefixid, fnamethai, lnamethai, fnameeng, lnameeng, email, mobile) values (1001, 1, 'สมชาย', 'ใจดี', 'Somchai', 'Jaidee', 'somchai@elverix.local', '0810000001');
+insert into lib_ptmember (memberid, prefixid, fnamethai, lnamethai, fnameeng, lnameeng, email, mobile) values (1002, 1, 'สมหญิง', 'รักเรียน', 'Somying', 'Rakrian', 'somying@elverix.local', '0810000002');
+insert into lib_ptmember (memberid, prefixid, fnamethai, lnamethai, fnameeng, lnameeng, email, mobile) values (1003, 1, 'มานะ', 'หมดอายุ', 'Mana', 'Modayu', '', '0810000003');
+insert into lib_ptuser (userid, memberid, barcode, usercode, pttypeid, locationid, userstatus, locked, startdate, expiredate, currentdeposit, ddlocationid)
+  select 1001, 1001, 'P1001', 'P1001', 1, 1, 1, 0, '25600101', '25991231', 0, 0 from dual
+  union all select 1002, 1002, 'P1002', 'P1002', 1, 1, 1, 0, '25600101', '25991231', 0, 0 from dual
+  union all select 1003, 1003, 'P1003', 'P1003', 1, 1, 1, 0, '25600101', '25610101', 0, 0 from dual;
