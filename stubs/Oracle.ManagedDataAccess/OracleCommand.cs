@@ -72,7 +72,7 @@ namespace Oracle.ManagedDataAccess.Client
         {
             if (_connection == null) throw new InvalidOperationException("Connection property has not been initialized.");
             if (_connection.State != ConnectionState.Open) throw new InvalidOperationException("Connection must be open for this operation");
-            var cmd = _connection.Inner.CreateCommand();
+            var cmd = _connection.Free().CreateCommand();
             cmd.CommandTimeout = CommandTimeout;
             cmd.Transaction = _connection.ActiveTransaction?.Inner;
             _outs.Clear();
@@ -193,7 +193,9 @@ namespace Oracle.ManagedDataAccess.Client
             try
             {
                 var cmd = Build();
-                return new OracleDataReader(cmd.ExecuteReader(behavior), cmd);
+                var reader = new OracleDataReader(cmd.ExecuteReader(behavior), cmd);
+                _connection.OpenReader = reader;
+                return reader;
             }
             catch (MySqlException ex)
             {

@@ -14,6 +14,20 @@ namespace Oracle.ManagedDataAccess.Client
         private string _connectionString = "";
         internal MySqlConnection Inner { get; private set; } = new MySqlConnection();
 
+        /// <summary>
+        /// The reader last opened on this connection. Oracle lets a reader stay open while other
+        /// commands run on its connection; MariaDB does not, so that reader keeps the rest of its
+        /// rows in memory before the connection is used again.
+        /// </summary>
+        internal OracleDataReader OpenReader { get; set; }
+
+        internal MySqlConnection Free()
+        {
+            OpenReader?.Detach();
+            OpenReader = null;
+            return Inner;
+        }
+
         public OracleConnection() { }
 
         public OracleConnection(string connectionString)
@@ -92,7 +106,7 @@ namespace Oracle.ManagedDataAccess.Client
         protected override DbTransaction BeginDbTransaction(IsolationLevel isolationLevel)
         {
             if (isolationLevel == IsolationLevel.Unspecified) isolationLevel = IsolationLevel.ReadCommitted;
-            ActiveTransaction = new OracleTransaction(this, Inner.BeginTransaction(isolationLevel));
+            ActiveTransaction = new OracleTransaction(this, Free().BeginTransaction(isolationLevel));
             return ActiveTransaction;
         }
 

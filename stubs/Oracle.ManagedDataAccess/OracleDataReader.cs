@@ -11,7 +11,9 @@ namespace Oracle.ManagedDataAccess.Client
 {
     public sealed class OracleDataReader : DbDataReader
     {
-        private readonly MySqlDataReader _inner;
+        private DbDataReader _inner;
+        private string[] _names;
+        private bool _hasRows, _onRow;
         private readonly MySqlCommand _command;
 
         internal OracleDataReader(MySqlDataReader inner, MySqlCommand command)
@@ -56,7 +58,7 @@ namespace Oracle.ManagedDataAccess.Client
         public override object this[string name] => GetValue(GetOrdinal(name));
         public override int Depth => _inner.Depth;
         public override int FieldCount => _inner.FieldCount;
-        public override bool HasRows => _inner.HasRows;
+        public override bool HasRows => _names == null ? _inner.HasRows : _hasRows;
         public override bool IsClosed => _inner.IsClosed;
         public override int RecordsAffected => _inner.RecordsAffected;
 
@@ -75,8 +77,14 @@ namespace Oracle.ManagedDataAccess.Client
         public override short GetInt16(int ordinal) => System.Convert.ToInt16(GetValue(ordinal));
         public override int GetInt32(int ordinal) => System.Convert.ToInt32(GetValue(ordinal));
         public override long GetInt64(int ordinal) => System.Convert.ToInt64(GetValue(ordinal));
-        public override string GetName(int ordinal) => _inner.GetName(ordinal);
-        public override int GetOrdinal(string name) => _inner.GetOrdinal(name);
+        public override string GetName(int ordinal) => _names == null ? _inner.GetName(ordinal) : _names[ordinal];
+        public override int GetOrdinal(string name)
+        {
+            if (_names == null) return _inner.GetOrdinal(name);
+            int i = Array.FindIndex(_names, n => string.Equals(n, name, StringComparison.OrdinalIgnoreCase));
+            if (i < 0) throw new IndexOutOfRangeException(name);
+            return i;
+        }
         public override string GetString(int ordinal) => System.Convert.ToString(GetValue(ordinal));
         public override object GetValue(int ordinal) => Convert(_inner.GetValue(ordinal));
 
@@ -89,7 +97,40 @@ namespace Oracle.ManagedDataAccess.Client
 
         public override bool IsDBNull(int ordinal) => _inner.IsDBNull(ordinal);
         public override bool NextResult() => _inner.NextResult();
-        public override bool Read() => _inner.Read();
+        public override bool Read() => _onRow = _inner.Read();
+
+        /// <summary>
+        /// Keeps the current row and the rest of this result in memory and gives the connection free
+        /// (see OracleConnection.OpenReader).
+        /// </summary>
+        internal void Detach()
+        {
+            if (_names != null || _inner.IsClosed) return;
+            int n = _inner.FieldCount;
+            var rows = new DataTable();
+            _names = new string[n];
+            for (int i = 0; i < n; i++)
+            {
+                _names[i] = _inner.GetName(i);
+                rows.Columns.Add("c" + i, _inner.GetFieldType(i));
+            }
+            _hasRows = _inner.HasRows;
+            bool current = _onRow;
+            var values = new object[n];
+            if (current)
+            {
+                _inner.GetValues(values);
+                rows.Rows.Add(values);
+            }
+            while (_inner.Read())
+            {
+                _inner.GetValues(values);
+                rows.Rows.Add(values);
+            }
+            _inner.Close();
+            _inner = rows.CreateDataReader();
+            if (current) _inner.Read();
+        }
         public override IEnumerator GetEnumerator() => new DbEnumerator(this);
 
         public override DataTable GetSchemaTable()

@@ -21,12 +21,14 @@ namespace Oracle.ManagedDataAccess.Client
         public override IsolationLevel IsolationLevel => Inner.IsolationLevel;
         public override void Commit()
         {
+            _connection.Free();
             Inner.Commit();
             End();
         }
 
         public override void Rollback()
         {
+            _connection.Free();
             Inner.Rollback();
             End();
         }
