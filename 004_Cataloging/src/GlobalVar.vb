@@ -5,17 +5,6 @@ Module GlobalVar
     Public Const NO_SETTING As BelsaVik.SearchFrom = CType(-1, BelsaVik.SearchFrom)
 End Module
 
-''' <summary>The formats the MARC editor exports a record to (UscMarcEditorMenu's export menu).</summary>
-Public Enum ExportFormat
-    MARC
-    MARCXML
-    MODS
-    OAI
-    RDF
-    SRW
-    DTD
-End Enum
-
 ''' <summary>What the user chose in a record view (FrmViewRDA, FrmViewUC): nothing yet, a new record, or replace or merge the open one.</summary>
 Public Enum NewOrReplace
     NoClicked

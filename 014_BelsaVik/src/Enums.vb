@@ -621,3 +621,23 @@ End Enum
 Public Enum SolrFilter
     Begin = 0
 End Enum
+''' <summary>The formats the MARC editors export a record to (their export menus in 003, 004, 012).</summary>
+Public Enum ExportFormat
+    MARC
+    MARCXML
+    MODS
+    OAI
+    RDF
+    SRW
+    DTD
+End Enum
+''' <summary>The catalogue an index belongs to, as the number its index messages carry.</summary>
+Public Enum Catalogue
+    srlArticle = 5
+End Enum
+Namespace Biblio
+    ''' <summary>The actions lib_bibhistory records (catactid), as the serials screens write them.</summary>
+    Public Enum ActivityLog1
+        ลบบทความ_สารสังเขปบทความ = 17
+    End Enum
+End Namespace

@@ -72,6 +72,10 @@ Public Class LayoutSerializer
         UserDefault = DontCreateExistingControls
         ' A stored template drawn on an empty panel
         Preview = CreateAllControls
+        ' A patron's card laid out on an empty panel, for printing (Patron's card batch)
+        Data = CreateAllControls
+        ' A patron's card laid out on an empty panel, for its preview
+        All = CreateAllControls
     End Enum
 
     Public Shared Sub LoadLayout(ByVal instance As Control, ByVal input As String, ByVal Mode As LoadMode)
