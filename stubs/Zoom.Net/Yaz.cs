@@ -29,9 +29,9 @@ namespace Zoom.Net
         private const int ERROR_CONNECT = 10000;
         private const int ERROR_TIMEOUT = 10007;
 
-        // The program marshals text as the Thai Windows ANSI code page (IndexZ39 builds its MARC
-        // record as one code-page-874 character per UTF-8 byte), so strings go to YAZ the same way.
-        private static readonly Encoding Ansi = Encoding.GetEncoding(874);
+        // Strings go to YAZ in the system's code page, as the binding's ANSI marshalling sends them:
+        // FrmZSearch reads its query bytes back through Encoding.Default for that.
+        private static readonly Encoding Ansi = Encoding.Default;
 
         public static byte[] Bytes(string s)
         {
