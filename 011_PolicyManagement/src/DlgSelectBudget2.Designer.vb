@@ -1,4 +1,3 @@
-Imports BelsaVik = WALAILib.WALAIFrameworkClass
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class DlgSelectBudget2
     Inherits BelsaVik._inheritForm

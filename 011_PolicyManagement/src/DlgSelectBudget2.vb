@@ -1,5 +1,4 @@
-Imports BelsaVik = WALAILib.WALAIFrameworkClass
-Imports BelsaVikAcq = WALAILib.WALAIAcquisition
+Imports BelsaVikAcq = PolicyManagement
 ''' <summary>
 ''' Picks one budget allocation for a fiscal year from a tree of units. Results are read through the
 ''' properties after the dialog returns OK.

@@ -27,3 +27,20 @@ Public Enum CallNoPart
     Division = 1
     Section = 2
 End Enum
+''' <summary>
+''' The modes FrmLocation opens in, numbered as its callers pass them: 1 add (every field open,
+''' nothing loaded), 2 show (read-only), 3 edit, 4 delete.
+''' </summary>
+Public Enum FormMode
+    View = 1
+    Show = 2
+    Edit = 3
+    Delete = 4
+End Enum
+''' <summary>
+''' The action number an error code names: module.form.action.kind.
+''' </summary>
+Public Enum ActionOnError
+    Load = 1
+    Save = 2
+End Enum

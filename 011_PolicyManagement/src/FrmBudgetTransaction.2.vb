@@ -205,7 +205,6 @@ Partial Public Class FrmBudgetTransaction
     Dim RootParent As String = ""
     Dim _STATUS As String = ""
     Dim UserID As String = ""
-    Dim _myunit = ""
     Dim myunit As String = ""
     Dim _BORID As String = ""
     Dim _BorrowerUnit As String = ""

@@ -279,7 +279,7 @@ Partial Public Class FrmBudgetTransaction
             Cursor = Cursors.WaitCursor
             Try
                 Dim tblDOC As New DataTable
-                If SysCulture.ToString = "en" Then
+                If LocalSettings.Default.SysCulture.ToString = "en" Then
                     tblDOC = objPolicy.QueryTransferDoc("transfer-EN", TFDOCID, 1)
                 Else
                     tblDOC = objPolicy.QueryTransferDoc("transfer-TH", TFDOCID, 1)
@@ -307,7 +307,7 @@ Partial Public Class FrmBudgetTransaction
             Cursor = Cursors.WaitCursor
             Try
                 Dim tblDOC As New DataTable
-                If SysCulture.ToString = "en" Then
+                If LocalSettings.Default.SysCulture.ToString = "en" Then
                     tblDOC = objPolicy.QueryBorrowDoc("borrow-EN", _BORID, 1)
                 Else
                     tblDOC = objPolicy.QueryBorrowDoc("borrow-TH", _BORID, 1)

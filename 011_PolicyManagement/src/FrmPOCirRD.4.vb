@@ -3,34 +3,6 @@ Imports BelsaVik
 Partial Public Class FrmPOCirRD
     Inherits BelsaVik._inheritForm
 
-    Property NDDREQUESTTYPE As DataTable
-    Property NDDTYPE As DataTable 'NDD TYPE
-    Property NDDLOGISTICCOMP As DataTable
-    ''' <summary>
-    ''' This property is separate from NDDREQUESTTYPE, and GetRequestType fills only NDDREQUESTTYPE.
-    ''' </summary>
-    Property NDDREQUESTTPE As DataTable 'NDD REQUEST
-    Property ITEMCLASS As DataTable
-    Property NDDITEMCLASS As DataTable
-    Property PTTYPE As DataTable
-    Property NDDPATRONTYPE As DataTable
-    Property NDDLOCATION As DataTable
-    Property _LOCATION As DataTable
-    Property NDDPOINT As DataTable
-    Property NDDLOCATIONPOINT As DataTable
-    Property NDDPOINTLINK As DataTable
-    Property _COLLECTION As DataTable
-    Property NDDCOLLECTION As DataTable
-    Property FileDSTATUSID As String 'status เอกสาร
-    Property PointDSTATUSID As String 'status จุดบริการ
-    Property HomeDSTATUSID As String 'status บ้าน
-    ''' <summary>
-    ''' Separate from FileDSTATUSID: FileStatus sets this one from the request type statuses, and
-    ''' DeliveryStatus sets the other from the delivery type statuses.
-    ''' </summary>
-    Property FileSTATUSID As String 'status เอกสาร
-    Property CopySTATUSID As String 'status ฉบับพิมพ์
-    Property RealItemSTATUSID As String 'status วัตถุจริง
     Private Sub FrmPOCirRD_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The first tab is shown without SelectedIndexChanged firing, so the delivery types have
         ' to be loaded here.

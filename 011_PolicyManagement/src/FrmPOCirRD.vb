@@ -118,31 +118,6 @@
     Friend WithEvents ColLogCoDelete As System.Windows.Forms.DataGridViewImageColumn
 
     ''' <summary>
-    ''' These auto-implemented properties are Nothing until a table is assigned, so reading rows
-    ''' before loading throws. Because they are Public, outside code can replace a table. A grid
-    ''' whose DataSource was set from the old table keeps showing the old one.
-    ''' </summary>
-    Public Property NDDREQUESTTYPE As DataTable
-    Public Property NDDTYPE As DataTable
-    Public Property NDDLOGISTICCOMP As DataTable
-    ''' <summary>
-    ''' NDDREQUESTTPE is its own property and not an alias of NDDREQUESTTYPE. Each holds its own
-    ''' table reference, and assigning one leaves the other unchanged.
-    ''' </summary>
-    Public Property NDDREQUESTTPE As DataTable
-    Public Property ITEMCLASS As DataTable
-    Public Property NDDITEMCLASS As DataTable
-    Public Property PTTYPE As DataTable
-    Public Property NDDPATRONTYPE As DataTable
-    Public Property NDDLOCATION As DataTable
-    Public Property _LOCATION As DataTable
-    Public Property NDDPOINT As DataTable
-    Public Property NDDLOCATIONPOINT As DataTable
-    Public Property NDDPOINTLINK As DataTable
-    Public Property _COLLECTION As DataTable
-    Public Property NDDCOLLECTION As DataTable
-
-    ''' <summary>
     ''' These status IDs start as Nothing. With the VB = operator on strings, Nothing compares equal
     ''' to "". An unset ID therefore matches an empty cell value instead of failing the comparison.
     ''' </summary>

@@ -1,5 +1,4 @@
 Imports BelsaVik
-Imports BelsaVik.Language
 Imports BelsaVik.Database
 Imports Oracle.ManagedDataAccess.Client
 ''' <summary>

@@ -44,6 +44,17 @@ Partial Public Class FrmSpineTemplate
         loadTemplate(tscTemplate.ComboBox.SelectedValue)
     End Sub
 
+    ''' <summary>
+    ''' A hand cursor over the template buttons, the arrow again when the mouse leaves them.
+    ''' </summary>
+    Private Sub tsb_mouseEnter()
+        Cursor = Cursors.Hand
+    End Sub
+
+    Private Sub tsb_mouseLeave()
+        Cursor = Cursors.Default
+    End Sub
+
 #Region "Template"
     '--------Template
     Private Sub getAllTemplate()

@@ -59,13 +59,13 @@ Public Class FrmTemplateList
                             End Function)
 
                 tssNew.DropDownItems.Clear()
-                For Each menu In fmts.OrderBy(Function(o) o.Text.ToLower)
+                For Each menu As ToolStripMenuItem In fmts.OrderBy(Function(o) o.Text.ToLower)
                     tssNew.DropDownItems.Add(menu)
                 Next
                 tssNew.Visible = True
                 tsbNew.Visible = False
                 cmsSubDetail.Items.Clear()
-                For Each menu In fmts.OrderBy(Function(o) o.Text.ToLower)
+                For Each menu As ToolStripMenuItem In fmts.OrderBy(Function(o) o.Text.ToLower)
                     cmsSubDetail.Items.Add(menu)
                 Next
             Case TemplateType.RDA
@@ -82,13 +82,13 @@ Public Class FrmTemplateList
                             End Function)
 
                 tssNew.DropDownItems.Clear()
-                For Each menu In fmts.OrderBy(Function(o) o.Text.ToLower)
+                For Each menu As ToolStripMenuItem In fmts.OrderBy(Function(o) o.Text.ToLower)
                     tssNew.DropDownItems.Add(menu)
                 Next
                 tssNew.Visible = True
                 tsbNew.Visible = False
                 cmsSubDetail.Items.Clear()
-                For Each menu In fmts.OrderBy(Function(o) o.Text.ToLower)
+                For Each menu As ToolStripMenuItem In fmts.OrderBy(Function(o) o.Text.ToLower)
                     cmsSubDetail.Items.Add(menu)
                 Next
             Case TemplateType.Holdings

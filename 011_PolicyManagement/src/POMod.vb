@@ -66,4 +66,11 @@ Module POMod
         End Try
         Return Ret > 0
     End Function
+    ''' <summary>
+    ''' The error code shown above a database message: module, form and error number, kind 1 (the
+    ''' same module.form.action.kind code the forms write out in full).
+    ''' </summary>
+    Public Function getMsgErrorString(ByVal formID As Integer, ByVal errorNo As Integer) As String
+        Return String.Format("{0}.{1}.{2}.{3}", ModuleID, formID, errorNo, "1")
+    End Function
 End Module

@@ -208,7 +208,7 @@ Public Class PTType
                 Try
                     strSQL = "update lib_pttype set pttypestatus = :status"
                     strSQL &= " where pttypeid = :pttypeid"
-                    For Each val In lstval
+                    For Each val As String In lstval
                         ' The command is reused for every key, so old parameters must be cleared
                         ' before adding new ones.
                         cmd.Parameters.Clear()

@@ -209,7 +209,7 @@ Public Class Position
                 Try
                     strSQL = "update lib_ptposition set positionstatus = :status"
                     strSQL &= " where positionid = :positionid"
-                    For Each val In lstval
+                    For Each val As String In lstval
                         ' Parameters from the previous key must be removed, or the next execution
                         ' sees extra bindings.
                         cmd.Parameters.Clear()

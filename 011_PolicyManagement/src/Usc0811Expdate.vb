@@ -1,4 +1,3 @@
-<System.ComponentModel.ToolboxItem(False)> _
 Public Class Usc0811Expdate
 
     Public Event Success(ByVal value As String)

@@ -1,4 +1,3 @@
-<System.ComponentModel.ToolboxItem(False)> _
 Public Class Usc14
     Public Event Success(ByVal value As String)
 

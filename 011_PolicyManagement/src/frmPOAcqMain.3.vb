@@ -495,7 +495,7 @@ Partial Public Class FrmPOAcqMain
         strSQL += " where docid = :docid"
         strSQL += " and locationid= :locationid"
         Dim objDB As New DbExecute
-        Dim Param() As SQLParam = {New SQLParam(":docid", docid),
+        Dim Param() As SQLParam = {New SQLParam(":docid", docid.ToString),
                                    New SQLParam(":locationid", LibConfig.LocationID)}
         Dim dt As DataTable = objDB.GetRows(strSQL, Param)
         If dt Is Nothing Then
