@@ -23,7 +23,7 @@ Public NotInheritable Class FrmZoneDetail
         ' that already exist in the DataSource.
         loadLocation()
         If locationid <> "0" Then
-            cmbLocation.SelectedValue = locationid
+            cmbLocation.SelectedValue = CDec(locationid)
         End If
     End Sub
 

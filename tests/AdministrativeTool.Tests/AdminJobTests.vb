@@ -51,4 +51,63 @@ Public Class AdminJobTests
         form.Close()
         authorities.Close()
     End Sub
+
+    <Fact>
+    Public Sub DeactivatingAClientTakesItOffTheListAndFreesItsSeat()
+        Dim id As String = Scalar("select nvl(max(clientid),0)+1 from lib_client")
+        db.Execute("insert into lib_client(clientid, mcaddress, computername, locationid, status) values(:id, :mac, 'PC-TEST', 1, 1)",
+                   New SQLParam(":id", id), New SQLParam(":mac", "AA-BB-CC-00-00-" & id))
+        Dim form = Session.OpenFromMenu(menu, "nodeclient")
+        Dim grid = Session.Find(Of DataGridView)(form, "dgvClient")
+        Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColClient").Value) = id)
+        Dim active As Integer = grid.Rows.Count
+        grid.CurrentCell = row.Cells("ColMC")
+        Session.Answering("Yes", Sub() Session.Raise(form, "dgvClient_CellContentClick", grid, New DataGridViewCellEventArgs(grid.Columns("ColDel").Index, row.Index)))
+        Assert.Equal("0", Scalar("select status from lib_client where clientid=:id", New SQLParam(":id", id)))
+        Assert.Equal(active - 1, grid.Rows.Count)
+        Assert.Contains("Maximum: 10 Client", form.Controls.Find("ToolStrip1", True).Concat(form.Controls.OfType(Of Control)).OfType(Of ToolStrip).SelectMany(Function(t) t.Items.Cast(Of ToolStripItem)).Select(Function(i) i.Text))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AZoneIsAddedOnceAndItsNameMayNotRepeatInTheLocation()
+        Dim name As String = "Zone " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim detail As New AdministrativeTool.FrmZoneDetail("1", "")
+        detail.Show()
+        Session.Find(Of TextBox)(detail, "txtName").Text = name
+        Session.Raise(detail, "btnSuccess_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(DialogResult.OK, detail.DialogResult)
+        Assert.Equal("1", Scalar("select count(*) from lib_vtczone where vtczonename=:n and locationid=1 and vtczonestatus=1", New SQLParam(":n", name)))
+        Dim again As New AdministrativeTool.FrmZoneDetail("1", "")
+        again.Show()
+        Session.Find(Of TextBox)(again, "txtName").Text = name.ToUpper
+        Dim said = Session.Answering("OK", Sub() Session.Raise(again, "btnSuccess_Click", Nothing, EventArgs.Empty))
+        Assert.Equal({"ชื่อโซนนี้มีอยู่แล้ว"}, said)
+        Assert.Equal("1", Scalar("select count(*) from lib_vtczone where lower(vtczonename)=lower(:n)", New SQLParam(":n", name)))
+        detail.Close()
+        again.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ExportWritesTheChosenBibAsIso2709()
+        Dim n As Integer = CInt(Scalar("select count(*) from lib_bibinfo")) + 900
+        Dim bib As String = "b" & n.ToString("00000000")
+        db.Execute("insert into lib_bibinfo(bibid, bibstatusid, mattypeid) values(:b, 1, 1)", New SQLParam(":b", bib))
+        db.Execute("insert into lib_bibleader(bibid, leader) values(:b, '00000nam a2200000 a 4500')", New SQLParam(":b", bib))
+        db.Execute("insert into lib_bibdirdf(bibid, tagid, indicator1, indicator2, subfield, linenumber) values(:b, '245', '1', '0', :s, '1')",
+                   New SQLParam(":b", bib), New SQLParam(":s", ChrW(31) & "aExported title"))
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), bib & ".mrc")
+        Dim form = Session.OpenFromMenu(menu, "nodeExportMarc")
+        Session.Find(Of RadioButton)(form, "rdbSpecific").Checked = True
+        Session.Find(Of TextBox)(form, "txtSBib").Text = CStr(n)
+        Session.Answering("OK", Sub()
+                                    Session.Raise(form, "btnExport_Click", Nothing, EventArgs.Empty)
+                                    Session.WaitFor(Function() Session.Find(Of Button)(form, "btnExport").Enabled)
+                                End Sub, file)
+        Dim written As String = IO.Directory.GetFiles(IO.Path.GetTempPath(), bib & "*.mrc").Select(Function(f) IO.File.ReadAllText(f)).Single
+        Assert.Contains("Exported title", written)
+        Assert.Equal(ChrW(29), written.Last)
+        Assert.Equal(Text.Encoding.UTF8.GetByteCount(written), CInt(written.Substring(0, 5)))
+        form.Close()
+    End Sub
 End Class

@@ -8,6 +8,13 @@ Imports BelsaVik
 Public Module Session
     Public ReadOnly DatabaseName As String = If(Environment.GetEnvironmentVariable("ELVERIX_DB"), "wulibph4")
 
+    ''' <summary>
+    ''' Errors a screen raised inside a WinForms event (Load, a timer...): Mono hands them to
+    ''' Application.ThreadException, or ends the application when nobody handles it.
+    ''' </summary>
+    Public ReadOnly Errors As New List(Of Exception)
+    Private listening As Boolean
+
     ''' <summary>Signs the officer in as FrmLogin does once the password is accepted.</summary>
     Public Sub SignIn(Optional ByVal username As String = "admin")
         Database.DbConfig.Server = "127.0.0.1"
@@ -22,6 +29,10 @@ Public Module Session
         Member.Users.OfficerGroup = dt.Rows(0)("offgrpid").ToString
         If Not Member.UserPrivilege.LoadPrivilege(Member.Users.OfficerGroup) Then Throw New InvalidOperationException("no rights for " & username)
         Library.LibConfig.LocationID = db.GetResult("select min(locationid) from lib_location where locationstatus='1'")
+        If Not listening Then
+            AddHandler Application.ThreadException, Sub(sender, e) Errors.Add(e.Exception)
+            listening = True
+        End If
         If PublicVar.MainForm Is Nothing OrElse PublicVar.MainForm.IsDisposed Then
             PublicVar.MainForm = New Form With {.IsMdiContainer = True, .WindowState = FormWindowState.Maximized}
             PublicVar.MainForm.Show()
@@ -31,26 +42,34 @@ Public Module Session
     ''' <summary>Clicks the node of a module menu as the shell's drop-down does; returns the screen it opened.</summary>
     Public Function OpenFromMenu(ByVal menu As ItfMenu, ByVal nodeName As String) As Form
         Dim node As TreeNode = menu.getTreeMenu.Nodes.Find(nodeName, True).First
+        Errors.Clear()
         menu.MenuClick(node)
         Application.DoEvents()
+        If Errors.Count > 0 Then Throw New InvalidOperationException("the screen failed: " & Errors(0).ToString, Errors(0))
         Return PublicVar.MainForm.ActiveMdiChild
     End Function
 
     ''' <summary>
     ''' Runs action, answering each message box it shows with the button of that text ("Yes", "OK",
-    ''' ...); returns the messages shown.
+    ''' ...) and each file dialog with fileName; returns the messages shown.
     ''' </summary>
-    Public Function Answering(ByVal answer As String, ByVal action As Action) As List(Of String)
+    Public Function Answering(ByVal answer As String, ByVal action As Action, Optional ByVal fileName As String = Nothing) As List(Of String)
         Dim seen As New List(Of String)
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                                   If Not f.GetType.FullName.Contains("MessageBox") Then Continue For
                                    Dim buttons = f.Controls.OfType(Of Button).ToList
-                                   Dim b As Button = buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = answer)
-                                   If b Is Nothing Then b = buttons.FirstOrDefault()
-                                   Dim text = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                   seen.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
+                                   Dim b As Button
+                                   If f.GetType.FullName.Contains("MessageBox") Then
+                                       b = If(buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = answer), buttons.FirstOrDefault())
+                                       Dim text = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                       seen.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
+                                   ElseIf f.GetType.FullName.Contains("CommonDialog") AndAlso fileName IsNot Nothing Then
+                                       f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
+                                       b = buttons.First(Function(x) {"Save", "Open"}.Contains(x.Text.Replace("&", "")))
+                                   Else
+                                       Continue For
+                                   End If
                                    If b IsNot Nothing Then b.PerformClick() Else f.Close()
                                Next
                            End Sub
