@@ -1,0 +1,64 @@
+Partial Class FrmInvoice
+    Inherits BelsaVik._inheritForm
+
+    Friend WithEvents LeftToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RightToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CenterToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChangeLogoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsbdel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbRefresh As System.Windows.Forms.ToolStripButton
+    Friend WithEvents pnlAddnew As System.Windows.Forms.Panel
+    Friend WithEvents btnAddnewCancel As System.Windows.Forms.Button
+    Friend WithEvents btnAddnewSave As System.Windows.Forms.Button
+    Friend WithEvents txtadddata As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtaddname As System.Windows.Forms.TextBox
+    Friend WithEvents tsbDisplaylogo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbHidelogo As System.Windows.Forms.ToolStripButton
+    Friend WithEvents pnlPaperpage As System.Windows.Forms.Panel
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtMGbottom As System.Windows.Forms.TextBox
+    Friend WithEvents txtMGTop As System.Windows.Forms.TextBox
+    Friend WithEvents txtSlipWidth As System.Windows.Forms.TextBox
+    Friend WithEvents btnSavePaperSize As System.Windows.Forms.Button
+    Friend WithEvents lbSlipPapersize As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txtMGRight As System.Windows.Forms.TextBox
+    Friend WithEvents txtMGLeft As System.Windows.Forms.TextBox
+    Friend WithEvents lbSlipcm As System.Windows.Forms.Label
+    Friend WithEvents pnlPrintarea As System.Windows.Forms.Panel
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents pnlHeader As System.Windows.Forms.Panel
+    Friend WithEvents pnlfooter As System.Windows.Forms.Panel
+    Friend WithEvents Panel12 As System.Windows.Forms.Panel
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Panel9 As System.Windows.Forms.Panel
+    Friend WithEvents Panel10 As System.Windows.Forms.Panel
+    Friend WithEvents pnlbody As System.Windows.Forms.Panel
+    Friend WithEvents lbslipWidth As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents lbA4Papersize As System.Windows.Forms.Label
+    Friend WithEvents lbA4size As System.Windows.Forms.Label
+    Friend WithEvents SplitContainer2 As System.Windows.Forms.SplitContainer
+    Friend WithEvents SplitContainer3 As System.Windows.Forms.SplitContainer
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tsbEdit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ChkData As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colimgdisplay As System.Windows.Forms.DataGridViewImageColumn
+
+End Class

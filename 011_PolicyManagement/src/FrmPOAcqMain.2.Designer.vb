@@ -1,0 +1,64 @@
+Partial Class FrmPOAcqMain
+    Inherits BelsaVik._inheritForm
+
+    Friend WithEvents tabSubCash As System.Windows.Forms.TabControl
+    Friend WithEvents tbCash As System.Windows.Forms.TabPage
+    Friend WithEvents tbOrder As System.Windows.Forms.TabPage
+    Friend WithEvents tbRepeat As System.Windows.Forms.TabPage
+    Friend WithEvents gbMaxRepeat As System.Windows.Forms.GroupBox
+    Friend WithEvents TableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents lblMaxRepeat As System.Windows.Forms.Label
+    Friend WithEvents rbtNotApprove As System.Windows.Forms.RadioButton
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents rbtApprove As System.Windows.Forms.RadioButton
+    Friend WithEvents txtMaxAmount As System.Windows.Forms.TextBox
+    Friend WithEvents lblMaxrepeat2 As System.Windows.Forms.Label
+    Friend WithEvents btnAddMaxRepeat As System.Windows.Forms.Button
+    Friend WithEvents btnDeleteMaxRepeat As System.Windows.Forms.Button
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents TableLayoutPanel5 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents rbtorderUse As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtOrderNouse As System.Windows.Forms.RadioButton
+    Friend WithEvents txtApprove As System.Windows.Forms.TextBox
+    Friend WithEvents txtOrder As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents btnSaveOrder As System.Windows.Forms.Button
+    Friend WithEvents btnDelOrder As System.Windows.Forms.Button
+    Friend WithEvents tbStatus As System.Windows.Forms.TabPage
+    Friend WithEvents SplitContainer3 As System.Windows.Forms.SplitContainer
+    Friend WithEvents CheckBox3 As System.Windows.Forms.CheckBox
+    Friend WithEvents dgvUnselectStatus As System.Windows.Forms.DataGridView
+    Friend WithEvents Panel10 As System.Windows.Forms.Panel
+    Friend WithEvents btnUnSelectStatus As System.Windows.Forms.Button
+    Friend WithEvents btnSelectStatus As System.Windows.Forms.Button
+    Friend WithEvents CheckBox4 As System.Windows.Forms.CheckBox
+    Friend WithEvents dgvSelectedStatus As System.Windows.Forms.DataGridView
+    Friend WithEvents Panel9 As System.Windows.Forms.Panel
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents rbtUseCash As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtNouseCash As System.Windows.Forms.RadioButton
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents tbCycle As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents TableLayoutPanel6 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents btnSuggCycle As System.Windows.Forms.Button
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents DateTimeStartA As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtDayPeriodA As System.Windows.Forms.TextBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnDelCycle As System.Windows.Forms.Button
+    Friend WithEvents btnSaveCycle As System.Windows.Forms.Button
+    Friend WithEvents dtgvSugg As System.Windows.Forms.DataGridView
+    Friend WithEvents tbClaim As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents TableLayoutPanel7 As System.Windows.Forms.TableLayoutPanel
+
+End Class

@@ -1,0 +1,63 @@
+Partial Class FrmPOAcqMain
+    Inherits BelsaVik._inheritForm
+    Implements BelsaVik.ItfAcqDocumentTemplate
+
+    Friend WithEvents TCPOACQMain As System.Windows.Forms.TabControl
+    Friend WithEvents TpMatType As System.Windows.Forms.TabPage
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents ChbACQItem As System.Windows.Forms.CheckBox
+    Friend WithEvents dgvUnSelectMattype As System.Windows.Forms.DataGridView
+    Friend WithEvents btnDeSelect As System.Windows.Forms.Button
+    Friend WithEvents btnSelect As System.Windows.Forms.Button
+    Friend WithEvents ChbAllItem As System.Windows.Forms.CheckBox
+    Friend WithEvents dgvSelectedMatType As System.Windows.Forms.DataGridView
+    Friend WithEvents TpLang As System.Windows.Forms.TabPage
+    Friend WithEvents SplitContainer2 As System.Windows.Forms.SplitContainer
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents dgvUnSelectLang As System.Windows.Forms.DataGridView
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents btnDeSelectLang As System.Windows.Forms.Button
+    Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents dgvSelectedLang As System.Windows.Forms.DataGridView
+    Friend WithEvents TpPriority As System.Windows.Forms.TabPage
+    Friend WithEvents pnlPriority As System.Windows.Forms.Panel
+    Friend WithEvents dgvPriority As System.Windows.Forms.DataGridView
+    Friend WithEvents tspPriority As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbAddPriority As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents tslResMemberType As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents tsbDelPriority As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents btnDownPriority As System.Windows.Forms.Button
+    Friend WithEvents btnUpPriority As System.Windows.Forms.Button
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents tpPosition As System.Windows.Forms.TabPage
+    Friend WithEvents dgvAcqPosition As System.Windows.Forms.DataGridView
+    Friend WithEvents tpTemplate As System.Windows.Forms.TabPage
+    Friend WithEvents pnldata As System.Windows.Forms.Panel
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtSubject As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents txtbody As System.Windows.Forms.TextBox
+    Friend WithEvents txtPatron As System.Windows.Forms.TextBox
+    Friend WithEvents txtfooter As System.Windows.Forms.TextBox
+    Friend WithEvents txtPosition As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents tpCashPolicy As System.Windows.Forms.TabPage
+    Friend WithEvents GBCashPolicy As System.Windows.Forms.GroupBox
+    Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents txtACQCashNormal As System.Windows.Forms.TextBox
+    Friend WithEvents lblACQPriorityName As System.Windows.Forms.Label
+    Friend WithEvents lblACQPriorityDesc As System.Windows.Forms.Label
+    Friend WithEvents txtACQCashMaxLimit As System.Windows.Forms.TextBox
+    Friend WithEvents btnDeleteCashPolicy As System.Windows.Forms.Button
+    Friend WithEvents btnSaveCashPolicy As System.Windows.Forms.Button
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel4 As System.Windows.Forms.TableLayoutPanel
+End Class

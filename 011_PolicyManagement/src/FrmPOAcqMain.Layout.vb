@@ -1,0 +1,1927 @@
+''' <summary>
+''' The layout of FrmPOAcqMain, whose designer pieces hold only its fields: the tab pages in
+''' their tab controls, each page's controls flowing in the order they were declared, tool strip
+''' items in their strips, grid columns in the grid the code reads them from.
+''' </summary>
+Partial Class FrmPOAcqMain
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.TCPOACQMain = New System.Windows.Forms.TabControl()
+        Me.TCPOACQMain.Name = "TCPOACQMain"
+        Me.TpMatType = New System.Windows.Forms.TabPage()
+        Me.TpMatType.Name = "TpMatType"
+        Me.SplitContainer1 = New System.Windows.Forms.SplitContainer()
+        Me.SplitContainer1.Name = "SplitContainer1"
+        Me.ChbACQItem = New System.Windows.Forms.CheckBox()
+        Me.ChbACQItem.Name = "ChbACQItem"
+        Me.dgvUnSelectMattype = New System.Windows.Forms.DataGridView()
+        Me.dgvUnSelectMattype.Name = "dgvUnSelectMattype"
+        Me.btnDeSelect = New System.Windows.Forms.Button()
+        Me.btnDeSelect.Name = "btnDeSelect"
+        Me.btnSelect = New System.Windows.Forms.Button()
+        Me.btnSelect.Name = "btnSelect"
+        Me.ChbAllItem = New System.Windows.Forms.CheckBox()
+        Me.ChbAllItem.Name = "ChbAllItem"
+        Me.dgvSelectedMatType = New System.Windows.Forms.DataGridView()
+        Me.dgvSelectedMatType.Name = "dgvSelectedMatType"
+        Me.TpLang = New System.Windows.Forms.TabPage()
+        Me.TpLang.Name = "TpLang"
+        Me.SplitContainer2 = New System.Windows.Forms.SplitContainer()
+        Me.SplitContainer2.Name = "SplitContainer2"
+        Me.CheckBox1 = New System.Windows.Forms.CheckBox()
+        Me.CheckBox1.Name = "CheckBox1"
+        Me.dgvUnSelectLang = New System.Windows.Forms.DataGridView()
+        Me.dgvUnSelectLang.Name = "dgvUnSelectLang"
+        Me.Panel4 = New System.Windows.Forms.Panel()
+        Me.Panel4.Name = "Panel4"
+        Me.btnDeSelectLang = New System.Windows.Forms.Button()
+        Me.btnDeSelectLang.Name = "btnDeSelectLang"
+        Me.CheckBox2 = New System.Windows.Forms.CheckBox()
+        Me.CheckBox2.Name = "CheckBox2"
+        Me.dgvSelectedLang = New System.Windows.Forms.DataGridView()
+        Me.dgvSelectedLang.Name = "dgvSelectedLang"
+        Me.TpPriority = New System.Windows.Forms.TabPage()
+        Me.TpPriority.Name = "TpPriority"
+        Me.pnlPriority = New System.Windows.Forms.Panel()
+        Me.pnlPriority.Name = "pnlPriority"
+        Me.dgvPriority = New System.Windows.Forms.DataGridView()
+        Me.dgvPriority.Name = "dgvPriority"
+        Me.tspPriority = New System.Windows.Forms.ToolStrip()
+        Me.tspPriority.Name = "tspPriority"
+        Me.tsbAddPriority = New System.Windows.Forms.ToolStripButton()
+        Me.tsbAddPriority.Name = "tsbAddPriority"
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
+        Me.tslResMemberType = New System.Windows.Forms.ToolStripLabel()
+        Me.tslResMemberType.Name = "tslResMemberType"
+        Me.tsbDelPriority = New System.Windows.Forms.ToolStripButton()
+        Me.tsbDelPriority.Name = "tsbDelPriority"
+        Me.Panel6 = New System.Windows.Forms.Panel()
+        Me.Panel6.Name = "Panel6"
+        Me.btnDownPriority = New System.Windows.Forms.Button()
+        Me.btnDownPriority.Name = "btnDownPriority"
+        Me.btnUpPriority = New System.Windows.Forms.Button()
+        Me.btnUpPriority.Name = "btnUpPriority"
+        Me.Panel5 = New System.Windows.Forms.Panel()
+        Me.Panel5.Name = "Panel5"
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Label3.Name = "Label3"
+        Me.tpPosition = New System.Windows.Forms.TabPage()
+        Me.tpPosition.Name = "tpPosition"
+        Me.dgvAcqPosition = New System.Windows.Forms.DataGridView()
+        Me.dgvAcqPosition.Name = "dgvAcqPosition"
+        Me.tpTemplate = New System.Windows.Forms.TabPage()
+        Me.tpTemplate.Name = "tpTemplate"
+        Me.pnldata = New System.Windows.Forms.Panel()
+        Me.pnldata.Name = "pnldata"
+        Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
+        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.Label6.Name = "Label6"
+        Me.txtSubject = New System.Windows.Forms.TextBox()
+        Me.txtSubject.Name = "txtSubject"
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.Label4.Name = "Label4"
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.Label7.Name = "Label7"
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.Label8.Name = "Label8"
+        Me.txtbody = New System.Windows.Forms.TextBox()
+        Me.txtbody.Name = "txtbody"
+        Me.txtPatron = New System.Windows.Forms.TextBox()
+        Me.txtPatron.Name = "txtPatron"
+        Me.txtfooter = New System.Windows.Forms.TextBox()
+        Me.txtfooter.Name = "txtfooter"
+        Me.txtPosition = New System.Windows.Forms.TextBox()
+        Me.txtPosition.Name = "txtPosition"
+        Me.Label9 = New System.Windows.Forms.Label()
+        Me.Label9.Name = "Label9"
+        Me.tpCashPolicy = New System.Windows.Forms.TabPage()
+        Me.tpCashPolicy.Name = "tpCashPolicy"
+        Me.GBCashPolicy = New System.Windows.Forms.GroupBox()
+        Me.GBCashPolicy.Name = "GBCashPolicy"
+        Me.TableLayoutPanel2 = New System.Windows.Forms.TableLayoutPanel()
+        Me.TableLayoutPanel2.Name = "TableLayoutPanel2"
+        Me.txtACQCashNormal = New System.Windows.Forms.TextBox()
+        Me.txtACQCashNormal.Name = "txtACQCashNormal"
+        Me.lblACQPriorityName = New System.Windows.Forms.Label()
+        Me.lblACQPriorityName.Name = "lblACQPriorityName"
+        Me.lblACQPriorityDesc = New System.Windows.Forms.Label()
+        Me.lblACQPriorityDesc.Name = "lblACQPriorityDesc"
+        Me.txtACQCashMaxLimit = New System.Windows.Forms.TextBox()
+        Me.txtACQCashMaxLimit.Name = "txtACQCashMaxLimit"
+        Me.btnDeleteCashPolicy = New System.Windows.Forms.Button()
+        Me.btnDeleteCashPolicy.Name = "btnDeleteCashPolicy"
+        Me.btnSaveCashPolicy = New System.Windows.Forms.Button()
+        Me.btnSaveCashPolicy.Name = "btnSaveCashPolicy"
+        Me.Label10 = New System.Windows.Forms.Label()
+        Me.Label10.Name = "Label10"
+        Me.Label11 = New System.Windows.Forms.Label()
+        Me.Label11.Name = "Label11"
+        Me.Label12 = New System.Windows.Forms.Label()
+        Me.Label12.Name = "Label12"
+        Me.TableLayoutPanel4 = New System.Windows.Forms.TableLayoutPanel()
+        Me.TableLayoutPanel4.Name = "TableLayoutPanel4"
+        Me.tabSubCash = New System.Windows.Forms.TabControl()
+        Me.tabSubCash.Name = "tabSubCash"
+        Me.tbCash = New System.Windows.Forms.TabPage()
+        Me.tbCash.Name = "tbCash"
+        Me.tbOrder = New System.Windows.Forms.TabPage()
+        Me.tbOrder.Name = "tbOrder"
+        Me.tbRepeat = New System.Windows.Forms.TabPage()
+        Me.tbRepeat.Name = "tbRepeat"
+        Me.gbMaxRepeat = New System.Windows.Forms.GroupBox()
+        Me.gbMaxRepeat.Name = "gbMaxRepeat"
+        Me.TableLayoutPanel3 = New System.Windows.Forms.TableLayoutPanel()
+        Me.TableLayoutPanel3.Name = "TableLayoutPanel3"
+        Me.lblMaxRepeat = New System.Windows.Forms.Label()
+        Me.lblMaxRepeat.Name = "lblMaxRepeat"
+        Me.rbtNotApprove = New System.Windows.Forms.RadioButton()
+        Me.rbtNotApprove.Name = "rbtNotApprove"
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.Label5.Name = "Label5"
+        Me.rbtApprove = New System.Windows.Forms.RadioButton()
+        Me.rbtApprove.Name = "rbtApprove"
+        Me.txtMaxAmount = New System.Windows.Forms.TextBox()
+        Me.txtMaxAmount.Name = "txtMaxAmount"
+        Me.lblMaxrepeat2 = New System.Windows.Forms.Label()
+        Me.lblMaxrepeat2.Name = "lblMaxrepeat2"
+        Me.btnAddMaxRepeat = New System.Windows.Forms.Button()
+        Me.btnAddMaxRepeat.Name = "btnAddMaxRepeat"
+        Me.btnDeleteMaxRepeat = New System.Windows.Forms.Button()
+        Me.btnDeleteMaxRepeat.Name = "btnDeleteMaxRepeat"
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.TableLayoutPanel5 = New System.Windows.Forms.TableLayoutPanel()
+        Me.TableLayoutPanel5.Name = "TableLayoutPanel5"
+        Me.Label13 = New System.Windows.Forms.Label()
+        Me.Label13.Name = "Label13"
+        Me.Label14 = New System.Windows.Forms.Label()
+        Me.Label14.Name = "Label14"
+        Me.Label16 = New System.Windows.Forms.Label()
+        Me.Label16.Name = "Label16"
+        Me.rbtorderUse = New System.Windows.Forms.RadioButton()
+        Me.rbtorderUse.Name = "rbtorderUse"
+        Me.rbtOrderNouse = New System.Windows.Forms.RadioButton()
+        Me.rbtOrderNouse.Name = "rbtOrderNouse"
+        Me.txtApprove = New System.Windows.Forms.TextBox()
+        Me.txtApprove.Name = "txtApprove"
+        Me.txtOrder = New System.Windows.Forms.TextBox()
+        Me.txtOrder.Name = "txtOrder"
+        Me.Label17 = New System.Windows.Forms.Label()
+        Me.Label17.Name = "Label17"
+        Me.Label18 = New System.Windows.Forms.Label()
+        Me.Label18.Name = "Label18"
+        Me.btnSaveOrder = New System.Windows.Forms.Button()
+        Me.btnSaveOrder.Name = "btnSaveOrder"
+        Me.btnDelOrder = New System.Windows.Forms.Button()
+        Me.btnDelOrder.Name = "btnDelOrder"
+        Me.tbStatus = New System.Windows.Forms.TabPage()
+        Me.tbStatus.Name = "tbStatus"
+        Me.SplitContainer3 = New System.Windows.Forms.SplitContainer()
+        Me.SplitContainer3.Name = "SplitContainer3"
+        Me.CheckBox3 = New System.Windows.Forms.CheckBox()
+        Me.CheckBox3.Name = "CheckBox3"
+        Me.dgvUnselectStatus = New System.Windows.Forms.DataGridView()
+        Me.dgvUnselectStatus.Name = "dgvUnselectStatus"
+        Me.Panel10 = New System.Windows.Forms.Panel()
+        Me.Panel10.Name = "Panel10"
+        Me.btnUnSelectStatus = New System.Windows.Forms.Button()
+        Me.btnUnSelectStatus.Name = "btnUnSelectStatus"
+        Me.btnSelectStatus = New System.Windows.Forms.Button()
+        Me.btnSelectStatus.Name = "btnSelectStatus"
+        Me.CheckBox4 = New System.Windows.Forms.CheckBox()
+        Me.CheckBox4.Name = "CheckBox4"
+        Me.dgvSelectedStatus = New System.Windows.Forms.DataGridView()
+        Me.dgvSelectedStatus.Name = "dgvSelectedStatus"
+        Me.Panel9 = New System.Windows.Forms.Panel()
+        Me.Panel9.Name = "Panel9"
+        Me.Label15 = New System.Windows.Forms.Label()
+        Me.Label15.Name = "Label15"
+        Me.Label21 = New System.Windows.Forms.Label()
+        Me.Label21.Name = "Label21"
+        Me.Label22 = New System.Windows.Forms.Label()
+        Me.Label22.Name = "Label22"
+        Me.rbtUseCash = New System.Windows.Forms.RadioButton()
+        Me.rbtUseCash.Name = "rbtUseCash"
+        Me.rbtNouseCash = New System.Windows.Forms.RadioButton()
+        Me.rbtNouseCash.Name = "rbtNouseCash"
+        Me.Label23 = New System.Windows.Forms.Label()
+        Me.Label23.Name = "Label23"
+        Me.tbCycle = New System.Windows.Forms.TabPage()
+        Me.tbCycle.Name = "tbCycle"
+        Me.GroupBox2 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox2.Name = "GroupBox2"
+        Me.TableLayoutPanel6 = New System.Windows.Forms.TableLayoutPanel()
+        Me.TableLayoutPanel6.Name = "TableLayoutPanel6"
+        Me.btnSuggCycle = New System.Windows.Forms.Button()
+        Me.btnSuggCycle.Name = "btnSuggCycle"
+        Me.Label26 = New System.Windows.Forms.Label()
+        Me.Label26.Name = "Label26"
+        Me.Label24 = New System.Windows.Forms.Label()
+        Me.Label24.Name = "Label24"
+        Me.DateTimeStartA = New System.Windows.Forms.DateTimePicker()
+        Me.DateTimeStartA.Name = "DateTimeStartA"
+        Me.txtDayPeriodA = New System.Windows.Forms.TextBox()
+        Me.txtDayPeriodA.Name = "txtDayPeriodA"
+        Me.Label25 = New System.Windows.Forms.Label()
+        Me.Label25.Name = "Label25"
+        Me.GroupBox8 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox8.Name = "GroupBox8"
+        Me.btnDelCycle = New System.Windows.Forms.Button()
+        Me.btnDelCycle.Name = "btnDelCycle"
+        Me.btnSaveCycle = New System.Windows.Forms.Button()
+        Me.btnSaveCycle.Name = "btnSaveCycle"
+        Me.dtgvSugg = New System.Windows.Forms.DataGridView()
+        Me.dtgvSugg.Name = "dtgvSugg"
+        Me.tbClaim = New System.Windows.Forms.TabPage()
+        Me.tbClaim.Name = "tbClaim"
+        Me.GroupBox4 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox4.Name = "GroupBox4"
+        Me.TableLayoutPanel7 = New System.Windows.Forms.TableLayoutPanel()
+        Me.TableLayoutPanel7.Name = "TableLayoutPanel7"
+        Me.cmdDeClaimA = New System.Windows.Forms.Button()
+        Me.cmdDeClaimA.Name = "cmdDeClaimA"
+        Me.cmdAddClaimA = New System.Windows.Forms.Button()
+        Me.cmdAddClaimA.Name = "cmdAddClaimA"
+        Me.dtgvClaimPolicy = New System.Windows.Forms.DataGridView()
+        Me.dtgvClaimPolicy.Name = "dtgvClaimPolicy"
+        Me.tabSubExamine = New System.Windows.Forms.TabControl()
+        Me.tabSubExamine.Name = "tabSubExamine"
+        Me.tbTeamPosition = New System.Windows.Forms.TabPage()
+        Me.tbTeamPosition.Name = "tbTeamPosition"
+        Me.tbTeam = New System.Windows.Forms.TabPage()
+        Me.tbTeam.Name = "tbTeam"
+        Me.DataGridViewTextBoxColumn9 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn9.Name = "DataGridViewTextBoxColumn9"
+        Me.Amount = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Amount.Name = "Amount"
+        Me.tbSugPos = New System.Windows.Forms.TabPage()
+        Me.tbSugPos.Name = "tbSugPos"
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.Panel1.Name = "Panel1"
+        Me.GroupBox3 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox3.Name = "GroupBox3"
+        Me.CheckBox6 = New System.Windows.Forms.CheckBox()
+        Me.CheckBox6.Name = "CheckBox6"
+        Me.dgvSelectedSugPosition = New System.Windows.Forms.DataGridView()
+        Me.dgvSelectedSugPosition.Name = "dgvSelectedSugPosition"
+        Me.SplitContainer4 = New System.Windows.Forms.SplitContainer()
+        Me.SplitContainer4.Name = "SplitContainer4"
+        Me.Panel12 = New System.Windows.Forms.Panel()
+        Me.Panel12.Name = "Panel12"
+        Me.dgvExamineInTeam = New System.Windows.Forms.DataGridView()
+        Me.dgvExamineInTeam.Name = "dgvExamineInTeam"
+        Me.ToolStrip3 = New System.Windows.Forms.ToolStrip()
+        Me.ToolStrip3.Name = "ToolStrip3"
+        Me.ToolStripButton3 = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripButton3.Name = "ToolStripButton3"
+        Me.ToolStripLabel1 = New System.Windows.Forms.ToolStripLabel()
+        Me.ToolStripLabel1.Name = "ToolStripLabel1"
+        Me.ToolStrip5 = New System.Windows.Forms.ToolStrip()
+        Me.ToolStrip5.Name = "ToolStrip5"
+        Me.ToolStripButton4 = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripButton4.Name = "ToolStripButton4"
+        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.ToolStripLabel5 = New System.Windows.Forms.ToolStripLabel()
+        Me.ToolStripLabel5.Name = "ToolStripLabel5"
+        Me.ToolStripButton6 = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripButton6.Name = "ToolStripButton6"
+        Me.SplitContainer5 = New System.Windows.Forms.SplitContainer()
+        Me.SplitContainer5.Name = "SplitContainer5"
+        Me.Panel11 = New System.Windows.Forms.Panel()
+        Me.Panel11.Name = "Panel11"
+        Me.dgvDocList = New System.Windows.Forms.DataGridView()
+        Me.dgvDocList.Name = "dgvDocList"
+        Me.Label35 = New System.Windows.Forms.Label()
+        Me.Label35.Name = "Label35"
+        Me.Label37 = New System.Windows.Forms.Label()
+        Me.Label37.Name = "Label37"
+        Me.txtClaimPeriod = New System.Windows.Forms.TextBox()
+        Me.txtClaimPeriod.Name = "txtClaimPeriod"
+        Me.Label36 = New System.Windows.Forms.Label()
+        Me.Label36.Name = "Label36"
+        Me.GroupBox5 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox5.Name = "GroupBox5"
+        Me.GroupBox6 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox6.Name = "GroupBox6"
+        Me.Label27 = New System.Windows.Forms.Label()
+        Me.Label27.Name = "Label27"
+        Me.txtMAXTIMESA = New System.Windows.Forms.TextBox()
+        Me.txtMAXTIMESA.Name = "txtMAXTIMESA"
+        Me.Label28 = New System.Windows.Forms.Label()
+        Me.Label28.Name = "Label28"
+        Me.BtnClamOk = New System.Windows.Forms.Button()
+        Me.BtnClamOk.Name = "BtnClamOk"
+        Me.Label38 = New System.Windows.Forms.Label()
+        Me.Label38.Name = "Label38"
+        Me.txtDocName = New System.Windows.Forms.TextBox()
+        Me.txtDocName.Name = "txtDocName"
+        Me.Label39 = New System.Windows.Forms.Label()
+        Me.Label39.Name = "Label39"
+        Me.btnClearCycle = New System.Windows.Forms.Button()
+        Me.btnClearCycle.Name = "btnClearCycle"
+        Me.txtTel = New System.Windows.Forms.TextBox()
+        Me.txtTel.Name = "txtTel"
+        Me.txtFax = New System.Windows.Forms.TextBox()
+        Me.txtFax.Name = "txtFax"
+        Me.Label40 = New System.Windows.Forms.Label()
+        Me.Label40.Name = "Label40"
+        Me.Label41 = New System.Windows.Forms.Label()
+        Me.Label41.Name = "Label41"
+        Me.ToolStrip4 = New System.Windows.Forms.ToolStrip()
+        Me.ToolStrip4.Name = "ToolStrip4"
+        Me.tsbAddPosition = New System.Windows.Forms.ToolStripButton()
+        Me.tsbAddPosition.Name = "tsbAddPosition"
+        Me.ToolStripLabel4 = New System.Windows.Forms.ToolStripLabel()
+        Me.ToolStripLabel4.Name = "ToolStripLabel4"
+        Me.pnlDocLang = New System.Windows.Forms.Panel()
+        Me.pnlDocLang.Name = "pnlDocLang"
+        Me.GroupBox7 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox7.Name = "GroupBox7"
+        Me.TableLayoutPanel8 = New System.Windows.Forms.TableLayoutPanel()
+        Me.TableLayoutPanel8.Name = "TableLayoutPanel8"
+        Me.Label42 = New System.Windows.Forms.Label()
+        Me.Label42.Name = "Label42"
+        Me.cmbDocLang = New System.Windows.Forms.ComboBox()
+        Me.cmbDocLang.Name = "cmbDocLang"
+        Me.Label43 = New System.Windows.Forms.Label()
+        Me.Label43.Name = "Label43"
+        Me.cmbDocType = New System.Windows.Forms.ComboBox()
+        Me.cmbDocType.Name = "cmbDocType"
+        Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
+        Me.ToolStrip1.Name = "ToolStrip1"
+        Me.ToolStripButton1 = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripButton1.Name = "ToolStripButton1"
+        Me.DataGridViewCheckBoxColumn1 = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.DataGridViewCheckBoxColumn1.Name = "DataGridViewCheckBoxColumn1"
+        Me.DataGridViewTextBoxColumn1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn1.Name = "DataGridViewTextBoxColumn1"
+        Me.DataGridViewTextBoxColumn2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn2.Name = "DataGridViewTextBoxColumn2"
+        Me.LANGCODE = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.LANGCODE.Name = "LANGCODE"
+        Me.DataGridViewCheckBoxColumn2 = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.DataGridViewCheckBoxColumn2.Name = "DataGridViewCheckBoxColumn2"
+        Me.DataGridViewTextBoxColumn4 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn4.Name = "DataGridViewTextBoxColumn4"
+        Me.SELECTEDLANGNAMETHAI = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.SELECTEDLANGNAMETHAI.Name = "SELECTEDLANGNAMETHAI"
+        Me.SELECTEDLANGCODE = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.SELECTEDLANGCODE.Name = "SELECTEDLANGCODE"
+        Me.DataGridViewCheckBoxColumn8 = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.DataGridViewCheckBoxColumn8.Name = "DataGridViewCheckBoxColumn8"
+        Me.DataGridViewTextBoxColumn10 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn10.Name = "DataGridViewTextBoxColumn10"
+        Me.DataGridViewTextBoxColumn12 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn12.Name = "DataGridViewTextBoxColumn12"
+        Me.ColEXCTEAMID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColEXCTEAMID.Name = "ColEXCTEAMID"
+        Me.ColDEFAULTFLAG = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColDEFAULTFLAG.Name = "ColDEFAULTFLAG"
+        Me.ColUSEFLAG = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColUSEFLAG.Name = "ColUSEFLAG"
+        Me.DataGridViewImageColumn7 = New System.Windows.Forms.DataGridViewImageColumn()
+        Me.DataGridViewImageColumn7.Name = "DataGridViewImageColumn7"
+        Me.DataGridViewImageColumn8 = New System.Windows.Forms.DataGridViewImageColumn()
+        Me.DataGridViewImageColumn8.Name = "DataGridViewImageColumn8"
+        Me.DataGridViewTextBoxColumn17 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn17.Name = "DataGridViewTextBoxColumn17"
+        Me.DataGridViewTextBoxColumn18 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn18.Name = "DataGridViewTextBoxColumn18"
+        Me.DataGridViewTextBoxColumn19 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn19.Name = "DataGridViewTextBoxColumn19"
+        Me.DataGridViewCheckBoxColumn6 = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.DataGridViewCheckBoxColumn6.Name = "DataGridViewCheckBoxColumn6"
+        Me.DataGridViewTextBoxColumn8 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn8.Name = "DataGridViewTextBoxColumn8"
+        Me.ColPCSDETAILTHAI = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColPCSDETAILTHAI.Name = "ColPCSDETAILTHAI"
+        Me.ColPCSID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColPCSID.Name = "ColPCSID"
+        Me.DataGridViewCheckBoxColumn7 = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.DataGridViewCheckBoxColumn7.Name = "DataGridViewCheckBoxColumn7"
+        Me.DataGridViewTextBoxColumn11 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn11.Name = "DataGridViewTextBoxColumn11"
+        Me.ColPCSDETAILTHAI2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColPCSDETAILTHAI2.Name = "ColPCSDETAILTHAI2"
+        Me.ColPCSID2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColPCSID2.Name = "ColPCSID2"
+        Me.tabSubDoc = New System.Windows.Forms.TabControl()
+        Me.tabSubDoc.Name = "tabSubDoc"
+        Me.TabPage1 = New System.Windows.Forms.TabPage()
+        Me.TabPage1.Name = "TabPage1"
+        Me.TabPage2 = New System.Windows.Forms.TabPage()
+        Me.TabPage2.Name = "TabPage2"
+        Me.tbSerial = New System.Windows.Forms.TabPage()
+        Me.tbSerial.Name = "tbSerial"
+        Me.Label44 = New System.Windows.Forms.Label()
+        Me.Label44.Name = "Label44"
+        Me.cmbDocLocation = New System.Windows.Forms.ComboBox()
+        Me.cmbDocLocation.Name = "cmbDocLocation"
+        Me.btnAddDocLocation = New System.Windows.Forms.Button()
+        Me.btnAddDocLocation.Name = "btnAddDocLocation"
+        Me.nFontsize = New System.Windows.Forms.NumericUpDown()
+        Me.nFontsize.Name = "nFontsize"
+        Me.btnFont = New System.Windows.Forms.Button()
+        Me.btnFont.Name = "btnFont"
+        Me.txtFontname = New System.Windows.Forms.TextBox()
+        Me.txtFontname.Name = "txtFontname"
+        Me.Label45 = New System.Windows.Forms.Label()
+        Me.Label45.Name = "Label45"
+        Me.Label46 = New System.Windows.Forms.Label()
+        Me.Label46.Name = "Label46"
+        Me.GroupBox10 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox10.Name = "GroupBox10"
+        Me.TableLayoutPanel10 = New System.Windows.Forms.TableLayoutPanel()
+        Me.TableLayoutPanel10.Name = "TableLayoutPanel10"
+        Me.Label47 = New System.Windows.Forms.Label()
+        Me.Label47.Name = "Label47"
+        Me.Label48 = New System.Windows.Forms.Label()
+        Me.Label48.Name = "Label48"
+        Me.Label49 = New System.Windows.Forms.Label()
+        Me.Label49.Name = "Label49"
+        Me.nLogoHeight = New System.Windows.Forms.NumericUpDown()
+        Me.nLogoHeight.Name = "nLogoHeight"
+        Me.nLogoWidth = New System.Windows.Forms.NumericUpDown()
+        Me.nLogoWidth.Name = "nLogoWidth"
+        Me.Label50 = New System.Windows.Forms.Label()
+        Me.Label50.Name = "Label50"
+        Me.Panel15 = New System.Windows.Forms.Panel()
+        Me.Panel15.Name = "Panel15"
+        Me.pbLogo = New System.Windows.Forms.PictureBox()
+        Me.pbLogo.Name = "pbLogo"
+        Me.GroupBox11 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox11.Name = "GroupBox11"
+        Me.tsControl = New System.Windows.Forms.ToolStrip()
+        Me.tsControl.Name = "tsControl"
+        Me.a_left = New System.Windows.Forms.ToolStripButton()
+        Me.a_left.Name = "a_left"
+        Me.a_center = New System.Windows.Forms.ToolStripButton()
+        Me.a_center.Name = "a_center"
+        Me.a_right = New System.Windows.Forms.ToolStripButton()
+        Me.a_right.Name = "a_right"
+        Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
+        Me.bold = New System.Windows.Forms.ToolStripButton()
+        Me.bold.Name = "bold"
+        Me.italic = New System.Windows.Forms.ToolStripButton()
+        Me.italic.Name = "italic"
+        Me.underline = New System.Windows.Forms.ToolStripButton()
+        Me.underline.Name = "underline"
+        Me.undo = New System.Windows.Forms.ToolStripButton()
+        Me.undo.Name = "undo"
+        Me.pnlHeader = New System.Windows.Forms.Panel()
+        Me.pnlHeader.Name = "pnlHeader"
+        Me.pnlLogo = New System.Windows.Forms.Panel()
+        Me.pnlLogo.Name = "pnlLogo"
+        Me.Panel16 = New System.Windows.Forms.Panel()
+        Me.Panel16.Name = "Panel16"
+        Me.btnCancel = New System.Windows.Forms.Button()
+        Me.btnCancel.Name = "btnCancel"
+        Me.btnSave = New System.Windows.Forms.Button()
+        Me.btnSave.Name = "btnSave"
+        Me.printDoc = New System.Drawing.Printing.PrintDocument()
+        Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
+        Me.ToolStripLabel2 = New System.Windows.Forms.ToolStripLabel()
+        Me.ToolStripLabel2.Name = "ToolStripLabel2"
+        Me.tsbfontsize = New System.Windows.Forms.ToolStripComboBox()
+        Me.tsbfontsize.Name = "tsbfontsize"
+        Me.GroupBox12 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox12.Name = "GroupBox12"
+        Me.SplitContainer6 = New System.Windows.Forms.SplitContainer()
+        Me.SplitContainer6.Name = "SplitContainer6"
+        Me.TableLayoutPanel11 = New System.Windows.Forms.TableLayoutPanel()
+        Me.TableLayoutPanel11.Name = "TableLayoutPanel11"
+        Me.Label51 = New System.Windows.Forms.Label()
+        Me.Label51.Name = "Label51"
+        Me.Label52 = New System.Windows.Forms.Label()
+        Me.Label52.Name = "Label52"
+        Me.Label53 = New System.Windows.Forms.Label()
+        Me.Label53.Name = "Label53"
+        Me.Label57 = New System.Windows.Forms.Label()
+        Me.Label57.Name = "Label57"
+        Me.Label58 = New System.Windows.Forms.Label()
+        Me.Label58.Name = "Label58"
+        Me.TableLayoutPanel12 = New System.Windows.Forms.TableLayoutPanel()
+        Me.TableLayoutPanel12.Name = "TableLayoutPanel12"
+        Me.Label54 = New System.Windows.Forms.Label()
+        Me.Label54.Name = "Label54"
+        Me.Label55 = New System.Windows.Forms.Label()
+        Me.Label55.Name = "Label55"
+        Me.Label56 = New System.Windows.Forms.Label()
+        Me.Label56.Name = "Label56"
+        Me.Label59 = New System.Windows.Forms.Label()
+        Me.Label59.Name = "Label59"
+        Me.Label60 = New System.Windows.Forms.Label()
+        Me.Label60.Name = "Label60"
+        Me.nPageW = New System.Windows.Forms.NumericUpDown()
+        Me.nPageW.Name = "nPageW"
+        Me.nPageH = New System.Windows.Forms.NumericUpDown()
+        Me.nPageH.Name = "nPageH"
+        Me.nEnvelopeW = New System.Windows.Forms.NumericUpDown()
+        Me.nEnvelopeW.Name = "nEnvelopeW"
+        Me.nEnvelopeH = New System.Windows.Forms.NumericUpDown()
+        Me.nEnvelopeH.Name = "nEnvelopeH"
+        Me.Label61 = New System.Windows.Forms.Label()
+        Me.Label61.Name = "Label61"
+        Me.nEnSize = New System.Windows.Forms.NumericUpDown()
+        Me.nEnSize.Name = "nEnSize"
+        Me.txtEnFont = New System.Windows.Forms.TextBox()
+        Me.txtEnFont.Name = "txtEnFont"
+        Me.Label63 = New System.Windows.Forms.Label()
+        Me.Label63.Name = "Label63"
+        Me.Label62 = New System.Windows.Forms.Label()
+        Me.Label62.Name = "Label62"
+        Me.Label64 = New System.Windows.Forms.Label()
+        Me.Label64.Name = "Label64"
+        Me.btnEnFont = New System.Windows.Forms.Button()
+        Me.btnEnFont.Name = "btnEnFont"
+        Me.TabControl1 = New System.Windows.Forms.TabControl()
+        Me.TabControl1.Name = "TabControl1"
+        Me.TabPage3 = New System.Windows.Forms.TabPage()
+        Me.TabPage3.Name = "TabPage3"
+        Me.GroupBox13 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox13.Name = "GroupBox13"
+        Me.btnDelExted = New System.Windows.Forms.Button()
+        Me.btnDelExted.Name = "btnDelExted"
+        Me.btnSaveExtend = New System.Windows.Forms.Button()
+        Me.btnSaveExtend.Name = "btnSaveExtend"
+        Me.TableLayoutPanel13 = New System.Windows.Forms.TableLayoutPanel()
+        Me.TableLayoutPanel13.Name = "TableLayoutPanel13"
+        Me.Label68 = New System.Windows.Forms.Label()
+        Me.Label68.Name = "Label68"
+        Me.txtSerialExtend = New System.Windows.Forms.TextBox()
+        Me.txtSerialExtend.Name = "txtSerialExtend"
+        Me.Label69 = New System.Windows.Forms.Label()
+        Me.Label69.Name = "Label69"
+        Me.Label70 = New System.Windows.Forms.Label()
+        Me.Label70.Name = "Label70"
+        Me.TabPage5 = New System.Windows.Forms.TabPage()
+        Me.TabPage5.Name = "TabPage5"
+        Me.GroupBox14 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox14.Name = "GroupBox14"
+        Me.TableLayoutPanel14 = New System.Windows.Forms.TableLayoutPanel()
+        Me.TableLayoutPanel14.Name = "TableLayoutPanel14"
+        Me.btnSaveSource = New System.Windows.Forms.Button()
+        Me.btnSaveSource.Name = "btnSaveSource"
+        Me.btnDelSource = New System.Windows.Forms.Button()
+        Me.btnDelSource.Name = "btnDelSource"
+        Me.Label71 = New System.Windows.Forms.Label()
+        Me.Label71.Name = "Label71"
+        Me.Label72 = New System.Windows.Forms.Label()
+        Me.Label72.Name = "Label72"
+        Me.Label73 = New System.Windows.Forms.Label()
+        Me.Label73.Name = "Label73"
+        Me.Label74 = New System.Windows.Forms.Label()
+        Me.Label74.Name = "Label74"
+        Me.Label75 = New System.Windows.Forms.Label()
+        Me.Label75.Name = "Label75"
+        Me.Label76 = New System.Windows.Forms.Label()
+        Me.Label76.Name = "Label76"
+        Me.Label77 = New System.Windows.Forms.Label()
+        Me.Label77.Name = "Label77"
+        Me.Label78 = New System.Windows.Forms.Label()
+        Me.Label78.Name = "Label78"
+        Me.Label79 = New System.Windows.Forms.Label()
+        Me.Label79.Name = "Label79"
+        Me.Label80 = New System.Windows.Forms.Label()
+        Me.Label80.Name = "Label80"
+        Me.Label81 = New System.Windows.Forms.Label()
+        Me.Label81.Name = "Label81"
+        Me.Label82 = New System.Windows.Forms.Label()
+        Me.Label82.Name = "Label82"
+        Me.Label83 = New System.Windows.Forms.Label()
+        Me.Label83.Name = "Label83"
+        Me.Label84 = New System.Windows.Forms.Label()
+        Me.Label84.Name = "Label84"
+        Me.D_CODE5 = New System.Windows.Forms.TextBox()
+        Me.D_CODE5.Name = "D_CODE5"
+        Me.D_CODE6 = New System.Windows.Forms.TextBox()
+        Me.D_CODE6.Name = "D_CODE6"
+        Me.D_CODE3 = New System.Windows.Forms.TextBox()
+        Me.D_CODE3.Name = "D_CODE3"
+        Me.D_CODE1 = New System.Windows.Forms.TextBox()
+        Me.D_CODE1.Name = "D_CODE1"
+        Me.D_CODE7 = New System.Windows.Forms.TextBox()
+        Me.D_CODE7.Name = "D_CODE7"
+        Me.D_CODE9 = New System.Windows.Forms.TextBox()
+        Me.D_CODE9.Name = "D_CODE9"
+        Me.D_CODE11 = New System.Windows.Forms.TextBox()
+        Me.D_CODE11.Name = "D_CODE11"
+        Me.D_CODE13 = New System.Windows.Forms.TextBox()
+        Me.D_CODE13.Name = "D_CODE13"
+        Me.D_CODE4 = New System.Windows.Forms.TextBox()
+        Me.D_CODE4.Name = "D_CODE4"
+        Me.D_CODE2 = New System.Windows.Forms.TextBox()
+        Me.D_CODE2.Name = "D_CODE2"
+        Me.D_CODE8 = New System.Windows.Forms.TextBox()
+        Me.D_CODE8.Name = "D_CODE8"
+        Me.D_CODE10 = New System.Windows.Forms.TextBox()
+        Me.D_CODE10.Name = "D_CODE10"
+        Me.D_CODE12 = New System.Windows.Forms.TextBox()
+        Me.D_CODE12.Name = "D_CODE12"
+        Me.D_CODE14 = New System.Windows.Forms.TextBox()
+        Me.D_CODE14.Name = "D_CODE14"
+        Me.TabPage6 = New System.Windows.Forms.TabPage()
+        Me.TabPage6.Name = "TabPage6"
+        Me.GroupBox15 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox15.Name = "GroupBox15"
+        Me.CheckBox5 = New System.Windows.Forms.CheckBox()
+        Me.CheckBox5.Name = "CheckBox5"
+        Me.dgvCause = New System.Windows.Forms.DataGridView()
+        Me.dgvCause.Name = "dgvCause"
+        Me.ToolStrip2 = New System.Windows.Forms.ToolStrip()
+        Me.ToolStrip2.Name = "ToolStrip2"
+        Me.DataGridViewImageColumn2 = New System.Windows.Forms.DataGridViewImageColumn()
+        Me.DataGridViewImageColumn2.Name = "DataGridViewImageColumn2"
+        Me.POSITIONID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.POSITIONID.Name = "POSITIONID"
+        Me.DataGridViewCheckBoxColumn11 = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.DataGridViewCheckBoxColumn11.Name = "DataGridViewCheckBoxColumn11"
+        Me.DataGridViewTextBoxColumn16 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn16.Name = "DataGridViewTextBoxColumn16"
+        Me.DataGridViewTextBoxColumn21 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn21.Name = "DataGridViewTextBoxColumn21"
+        Me.ColEXCTEAMID1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColEXCTEAMID1.Name = "ColEXCTEAMID1"
+        Me.DataGridViewTextBoxColumn23 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn23.Name = "DataGridViewTextBoxColumn23"
+        Me.DataGridViewTextBoxColumn24 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn24.Name = "DataGridViewTextBoxColumn24"
+        Me.DataGridViewImageColumn12 = New System.Windows.Forms.DataGridViewImageColumn()
+        Me.DataGridViewImageColumn12.Name = "DataGridViewImageColumn12"
+        Me.DataGridViewImageColumn13 = New System.Windows.Forms.DataGridViewImageColumn()
+        Me.DataGridViewImageColumn13.Name = "DataGridViewImageColumn13"
+        Me.DataGridViewCheckBoxColumn4 = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.DataGridViewCheckBoxColumn4.Name = "DataGridViewCheckBoxColumn4"
+        Me.DataGridViewTextBoxColumn6 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn6.Name = "DataGridViewTextBoxColumn6"
+        Me.DOCNAME = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DOCNAME.Name = "DOCNAME"
+        Me.TYPENAME = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.TYPENAME.Name = "TYPENAME"
+        Me.DOCID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DOCID.Name = "DOCID"
+        Me.Coldoctype = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Coldoctype.Name = "Coldoctype"
+        Me.DataGridViewImageColumn3 = New System.Windows.Forms.DataGridViewImageColumn()
+        Me.DataGridViewImageColumn3.Name = "DataGridViewImageColumn3"
+        Me.ColNo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColNo.Name = "ColNo"
+        Me.ColStartDate = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColStartDate.Name = "ColStartDate"
+        Me.ColEndDate = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColEndDate.Name = "ColEndDate"
+        Me.Coldescription = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Coldescription.Name = "Coldescription"
+        Me.Colstart = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Colstart.Name = "Colstart"
+        Me.Colend = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Colend.Name = "Colend"
+        Me.Colcycid = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Colcycid.Name = "Colcycid"
+        Me.Colcycleedit = New System.Windows.Forms.DataGridViewImageColumn()
+        Me.Colcycleedit.Name = "Colcycleedit"
+        Me.DataGridViewCheckBoxColumn5 = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.DataGridViewCheckBoxColumn5.Name = "DataGridViewCheckBoxColumn5"
+        Me.DataGridViewTextBoxColumn7 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn7.Name = "DataGridViewTextBoxColumn7"
+        Me.Colcausethai = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Colcausethai.Name = "Colcausethai"
+        Me.Colcauseeng = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Colcauseeng.Name = "Colcauseeng"
+        Me.Colcauseid = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Colcauseid.Name = "Colcauseid"
+        Me.Column2 = New System.Windows.Forms.DataGridViewImageColumn()
+        Me.Column2.Name = "Column2"
+        Me.DataGridViewImageColumn4 = New System.Windows.Forms.DataGridViewImageColumn()
+        Me.DataGridViewImageColumn4.Name = "DataGridViewImageColumn4"
+        Me.checkUnSelectMattype = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.checkUnSelectMattype.Name = "checkUnSelectMattype"
+        Me.MatTypeNo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.MatTypeNo.Name = "MatTypeNo"
+        Me.MatTypeName = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.MatTypeName.Name = "MatTypeName"
+        Me.MatTypeID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.MatTypeID.Name = "MatTypeID"
+        Me.SelectedMatChk = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.SelectedMatChk.Name = "SelectedMatChk"
+        Me.SelectMatTypeNo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.SelectMatTypeNo.Name = "SelectMatTypeNo"
+        Me.SelectedMatTypeName = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.SelectedMatTypeName.Name = "SelectedMatTypeName"
+        Me.SelectedMatTypeID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.SelectedMatTypeID.Name = "SelectedMatTypeID"
+        Me.check = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.check.Name = "check"
+        Me.DataGridViewTextBoxColumn3 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn3.Name = "DataGridViewTextBoxColumn3"
+        Me.PRIONAME = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.PRIONAME.Name = "PRIONAME"
+        Me.PRIONAMEENG = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.PRIONAMEENG.Name = "PRIONAMEENG"
+        Me.PrioDesc = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.PrioDesc.Name = "PrioDesc"
+        Me.PRIOID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.PRIOID.Name = "PRIOID"
+        Me.edit = New System.Windows.Forms.DataGridViewImageColumn()
+        Me.edit.Name = "edit"
+        Me.Del = New System.Windows.Forms.DataGridViewImageColumn()
+        Me.Del.Name = "Del"
+        Me.DataGridViewCheckBoxColumn9 = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.DataGridViewCheckBoxColumn9.Name = "DataGridViewCheckBoxColumn9"
+        Me.DataGridViewTextBoxColumn14 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn14.Name = "DataGridViewTextBoxColumn14"
+        Me.colpositionname = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colpositionname.Name = "colpositionname"
+        Me.Colpositionid = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Colpositionid.Name = "Colpositionid"
+        Me.Collocationid = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Collocationid.Name = "Collocationid"
+        Me.Column1 = New System.Windows.Forms.DataGridViewImageColumn()
+        Me.Column1.Name = "Column1"
+        Me.DataGridViewCheckBoxColumn10 = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.DataGridViewCheckBoxColumn10.Name = "DataGridViewCheckBoxColumn10"
+        Me.DataGridViewTextBoxColumn13 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn13.Name = "DataGridViewTextBoxColumn13"
+        Me.DataGridViewTextBoxColumn15 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn15.Name = "DataGridViewTextBoxColumn15"
+        Me.Colepositionid = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Colepositionid.Name = "Colepositionid"
+        Me.DataGridViewTextBoxColumn20 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn20.Name = "DataGridViewTextBoxColumn20"
+        Me.DataGridViewImageColumn5 = New System.Windows.Forms.DataGridViewImageColumn()
+        Me.DataGridViewImageColumn5.Name = "DataGridViewImageColumn5"
+        Me.ToolStrip7 = New System.Windows.Forms.ToolStrip()
+        Me.ToolStrip7.Name = "ToolStrip7"
+        Me.tsbSave = New System.Windows.Forms.ToolStripButton()
+        Me.tsbSave.Name = "tsbSave"
+        Me.ToolStripSeparator7 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripSeparator7.Name = "ToolStripSeparator7"
+        Me.ToolStripLabel7 = New System.Windows.Forms.ToolStripLabel()
+        Me.ToolStripLabel7.Name = "ToolStripLabel7"
+        Me.ToolStripButton8 = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripButton8.Name = "ToolStripButton8"
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Label1.Name = "Label1"
+        Me.lblDescription = New System.Windows.Forms.TextBox()
+        Me.lblDescription.Name = "lblDescription"
+        Me.ToolStrip8 = New System.Windows.Forms.ToolStrip()
+        Me.ToolStrip8.Name = "ToolStrip8"
+        Me.tsbAddCurrency = New System.Windows.Forms.ToolStripButton()
+        Me.tsbAddCurrency.Name = "tsbAddCurrency"
+        Me.ToolStripSeparator8 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripSeparator8.Name = "ToolStripSeparator8"
+        Me.ToolStripLabel8 = New System.Windows.Forms.ToolStripLabel()
+        Me.ToolStripLabel8.Name = "ToolStripLabel8"
+        Me.tsbEditCurrency = New System.Windows.Forms.ToolStripButton()
+        Me.tsbEditCurrency.Name = "tsbEditCurrency"
+        Me.tsbAddCause = New System.Windows.Forms.ToolStripButton()
+        Me.tsbAddCause.Name = "tsbAddCause"
+        Me.ToolStripSeparator5 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripSeparator5.Name = "ToolStripSeparator5"
+        Me.ToolStripLabel3 = New System.Windows.Forms.ToolStripLabel()
+        Me.ToolStripLabel3.Name = "ToolStripLabel3"
+        Me.ToolStripButton5 = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripButton5.Name = "ToolStripButton5"
+        Me.Button5 = New System.Windows.Forms.Button()
+        Me.Button5.Name = "Button5"
+        Me.tbCurrency = New System.Windows.Forms.TabPage()
+        Me.tbCurrency.Name = "tbCurrency"
+        Me.dgvCurrency = New System.Windows.Forms.DataGridView()
+        Me.dgvCurrency.Name = "dgvCurrency"
+        Me.tbEDB = New System.Windows.Forms.TabPage()
+        Me.tbEDB.Name = "tbEDB"
+        Me.TabControl2 = New System.Windows.Forms.TabControl()
+        Me.TabControl2.Name = "TabControl2"
+        Me.TabPage7 = New System.Windows.Forms.TabPage()
+        Me.TabPage7.Name = "TabPage7"
+        Me.TabPage8 = New System.Windows.Forms.TabPage()
+        Me.TabPage8.Name = "TabPage8"
+        Me.GroupBox16 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox16.Name = "GroupBox16"
+        Me.CheckBox7 = New System.Windows.Forms.CheckBox()
+        Me.CheckBox7.Name = "CheckBox7"
+        Me.dgvESuggest = New System.Windows.Forms.DataGridView()
+        Me.dgvESuggest.Name = "dgvESuggest"
+        Me.ToolStrip6 = New System.Windows.Forms.ToolStrip()
+        Me.ToolStrip6.Name = "ToolStrip6"
+        Me.tsbAddESuggest = New System.Windows.Forms.ToolStripButton()
+        Me.tsbAddESuggest.Name = "tsbAddESuggest"
+        Me.ToolStripSeparator6 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripSeparator6.Name = "ToolStripSeparator6"
+        Me.ToolStripLabel6 = New System.Windows.Forms.ToolStripLabel()
+        Me.ToolStripLabel6.Name = "ToolStripLabel6"
+        Me.ToolStripButton7 = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripButton7.Name = "ToolStripButton7"
+        Me.GroupBox17 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox17.Name = "GroupBox17"
+        Me.TableLayoutPanel15 = New System.Windows.Forms.TableLayoutPanel()
+        Me.TableLayoutPanel15.Name = "TableLayoutPanel15"
+        Me.Label88 = New System.Windows.Forms.Label()
+        Me.Label88.Name = "Label88"
+        Me.txtWarningEDB = New System.Windows.Forms.TextBox()
+        Me.txtWarningEDB.Name = "txtWarningEDB"
+        Me.Label89 = New System.Windows.Forms.Label()
+        Me.Label89.Name = "Label89"
+        Me.Label90 = New System.Windows.Forms.Label()
+        Me.Label90.Name = "Label90"
+        Me.Button6 = New System.Windows.Forms.Button()
+        Me.Button6.Name = "Button6"
+        Me.Button8 = New System.Windows.Forms.Button()
+        Me.Button8.Name = "Button8"
+        Me.DataGridViewImageColumn6 = New System.Windows.Forms.DataGridViewImageColumn()
+        Me.DataGridViewImageColumn6.Name = "DataGridViewImageColumn6"
+        Me.DataGridViewImageColumn9 = New System.Windows.Forms.DataGridViewImageColumn()
+        Me.DataGridViewImageColumn9.Name = "DataGridViewImageColumn9"
+        Me.DataGridViewImageColumn10 = New System.Windows.Forms.DataGridViewImageColumn()
+        Me.DataGridViewImageColumn10.Name = "DataGridViewImageColumn10"
+        Me.DataGridViewImageColumn11 = New System.Windows.Forms.DataGridViewImageColumn()
+        Me.DataGridViewImageColumn11.Name = "DataGridViewImageColumn11"
+        Me.dgvExaimeTeam = New System.Windows.Forms.DataGridView()
+        Me.dgvExaimeTeam.Name = "dgvExaimeTeam"
+        Me.btnSelectLang = New System.Windows.Forms.Button()
+        Me.btnSelectLang.Name = "btnSelectLang"
+        Me.lblSplit = New System.Windows.Forms.Label()
+        Me.lblSplit.Name = "lblSplit"
+        Me.imgLst = New System.Windows.Forms.ImageList(Me.components)
+        Me.Label91 = New System.Windows.Forms.Label()
+        Me.Label91.Name = "Label91"
+        Me.FlowLayoutPanel1 = New System.Windows.Forms.FlowLayoutPanel()
+        Me.FlowLayoutPanel1.Name = "FlowLayoutPanel1"
+        Me.FlowLayoutPanel2 = New System.Windows.Forms.FlowLayoutPanel()
+        Me.FlowLayoutPanel2.Name = "FlowLayoutPanel2"
+        Me.FlowLayoutPanel3 = New System.Windows.Forms.FlowLayoutPanel()
+        Me.FlowLayoutPanel3.Name = "FlowLayoutPanel3"
+        Me.FlowLayoutPanel4 = New System.Windows.Forms.FlowLayoutPanel()
+        Me.FlowLayoutPanel4.Name = "FlowLayoutPanel4"
+        Me.FlowLayoutPanel5 = New System.Windows.Forms.FlowLayoutPanel()
+        Me.FlowLayoutPanel5.Name = "FlowLayoutPanel5"
+        Me.FlowLayoutPanel6 = New System.Windows.Forms.FlowLayoutPanel()
+        Me.FlowLayoutPanel6.Name = "FlowLayoutPanel6"
+        Me.FlowLayoutPanel8 = New System.Windows.Forms.FlowLayoutPanel()
+        Me.FlowLayoutPanel8.Name = "FlowLayoutPanel8"
+        Me.GroupBox18 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox18.Name = "GroupBox18"
+        Me.GroupBox19 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox19.Name = "GroupBox19"
+        Me.GroupBox20 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox20.Name = "GroupBox20"
+        Me.GroupBox21 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox21.Name = "GroupBox21"
+        Me.GroupBox22 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox22.Name = "GroupBox22"
+        Me.GroupBox23 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox23.Name = "GroupBox23"
+        Me.GroupBox24 = New System.Windows.Forms.GroupBox()
+        Me.GroupBox24.Name = "GroupBox24"
+        Me.Panel3 = New System.Windows.Forms.Panel()
+        Me.Panel3.Name = "Panel3"
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.Panel2.Name = "Panel2"
+        Me.Panel8 = New System.Windows.Forms.Panel()
+        Me.Panel8.Name = "Panel8"
+        Me.Panel7 = New System.Windows.Forms.Panel()
+        Me.Panel7.Name = "Panel7"
+        Me.Panel14 = New System.Windows.Forms.Panel()
+        Me.Panel14.Name = "Panel14"
+        Me.Panel13 = New System.Windows.Forms.Panel()
+        Me.Panel13.Name = "Panel13"
+        Me.Panel17 = New System.Windows.Forms.Panel()
+        Me.Panel17.Name = "Panel17"
+        Me.Panel18 = New System.Windows.Forms.Panel()
+        Me.Panel18.Name = "Panel18"
+        Me.Panel19 = New System.Windows.Forms.Panel()
+        Me.Panel19.Name = "Panel19"
+        Me.Panel21 = New System.Windows.Forms.Panel()
+        Me.Panel21.Name = "Panel21"
+        Me.Panel20 = New System.Windows.Forms.Panel()
+        Me.Panel20.Name = "Panel20"
+        Me.Panel22 = New System.Windows.Forms.Panel()
+        Me.Panel22.Name = "Panel22"
+        Me.Panel23 = New System.Windows.Forms.Panel()
+        Me.Panel23.Name = "Panel23"
+        Me.DataGridViewCheckBoxColumn3 = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.DataGridViewCheckBoxColumn3.Name = "DataGridViewCheckBoxColumn3"
+        Me.DataGridViewTextBoxColumn5 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.DataGridViewTextBoxColumn5.Name = "DataGridViewTextBoxColumn5"
+        Me.POSITIONNAMETHAI = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.POSITIONNAMETHAI.Name = "POSITIONNAMETHAI"
+        Me.POSITIONNAMEENG = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.POSITIONNAMEENG.Name = "POSITIONNAMEENG"
+        Me.DataGridViewImageColumn1 = New System.Windows.Forms.DataGridViewImageColumn()
+        Me.DataGridViewImageColumn1.Name = "DataGridViewImageColumn1"
+        Me.ToolStripButton9 = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripButton9.Name = "ToolStripButton9"
+        Me.colCurNo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colCurNo.Name = "colCurNo"
+        Me.colCurCountry = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colCurCountry.Name = "colCurCountry"
+        Me.colCur = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colCur.Name = "colCur"
+        Me.colCurRate = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colCurRate.Name = "colCurRate"
+        Me.colDate = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colDate.Name = "colDate"
+        Me.colCurID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colCurID.Name = "colCurID"
+        Me.colCurUrl = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colCurUrl.Name = "colCurUrl"
+        Dim flows As New Dictionary(Of Control, FlowLayoutPanel)
+        Dim place As Action(Of Control, Control, Boolean) = Sub(host, c, breakAfter)
+                                                              If Not flows.ContainsKey(host) Then
+                                                                  flows(host) = New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True, .WrapContents = True}
+                                                                  host.Controls.Add(flows(host))
+                                                              End If
+                                                              flows(host).Controls.Add(c)
+                                                              flows(host).SetFlowBreak(c, breakAfter)
+                                                          End Sub
+        Dim pnlLeft As New Panel With {.Dock = DockStyle.Left, .Width = 340, .Name = "pnlLayoutLeft"}
+        Me.TCPOACQMain.Size = New Size(900, 480)
+        Me.TCPOACQMain.Dock = DockStyle.Fill
+        Me.TpMatType.Text = "Mat Type"
+        Me.TCPOACQMain.TabPages.Add(Me.TpMatType)
+        Me.ChbACQItem.Text = "ACQ Item"
+        Me.ChbACQItem.AutoSize = True
+        place(Me.TpMatType, Me.ChbACQItem, True)
+        Me.dgvUnSelectMattype.Size = New Size(900, 280)
+        Me.dgvUnSelectMattype.AllowUserToAddRows = False
+        Me.dgvUnSelectMattype.RowHeadersVisible = False
+        Me.dgvUnSelectMattype.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        place(Me.TpMatType, Me.dgvUnSelectMattype, True)
+        Me.btnDeSelect.Text = "De Select"
+        Me.btnDeSelect.AutoSize = True
+        place(Me.TpMatType, Me.btnDeSelect, True)
+        Me.btnSelect.Text = "Select"
+        Me.btnSelect.AutoSize = True
+        place(Me.TpMatType, Me.btnSelect, True)
+        Me.ChbAllItem.Text = "All Item"
+        Me.ChbAllItem.AutoSize = True
+        place(Me.TpMatType, Me.ChbAllItem, True)
+        Me.dgvSelectedMatType.Size = New Size(900, 280)
+        Me.dgvSelectedMatType.AllowUserToAddRows = False
+        Me.dgvSelectedMatType.RowHeadersVisible = False
+        Me.dgvSelectedMatType.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        place(Me.TpMatType, Me.dgvSelectedMatType, True)
+        Me.TpLang.Text = "Lang"
+        Me.TCPOACQMain.TabPages.Add(Me.TpLang)
+        Me.CheckBox1.Text = "Check Box 1"
+        Me.CheckBox1.AutoSize = True
+        place(Me.TpLang, Me.CheckBox1, True)
+        Me.dgvUnSelectLang.Size = New Size(900, 280)
+        Me.dgvUnSelectLang.AllowUserToAddRows = False
+        Me.dgvUnSelectLang.RowHeadersVisible = False
+        Me.dgvUnSelectLang.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        place(Me.TpLang, Me.dgvUnSelectLang, True)
+        Me.btnDeSelectLang.Text = "De Select Lang"
+        Me.btnDeSelectLang.AutoSize = True
+        place(Me.TpLang, Me.btnDeSelectLang, True)
+        Me.CheckBox2.Text = "Check Box 2"
+        Me.CheckBox2.AutoSize = True
+        place(Me.TpLang, Me.CheckBox2, True)
+        Me.dgvSelectedLang.Size = New Size(900, 280)
+        Me.dgvSelectedLang.AllowUserToAddRows = False
+        Me.dgvSelectedLang.RowHeadersVisible = False
+        Me.dgvSelectedLang.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        place(Me.TpLang, Me.dgvSelectedLang, True)
+        Me.TpPriority.Text = "Priority"
+        Me.TCPOACQMain.TabPages.Add(Me.TpPriority)
+        Me.dgvPriority.Size = New Size(900, 280)
+        Me.dgvPriority.AllowUserToAddRows = False
+        Me.dgvPriority.RowHeadersVisible = False
+        Me.dgvPriority.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        place(Me.TpPriority, Me.dgvPriority, True)
+        Me.tspPriority.Dock = DockStyle.Top
+        Me.TpPriority.Controls.Add(Me.tspPriority)
+        Me.tsbAddPriority.Text = "Add Priority"
+        Me.tsbAddPriority.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
+        Me.tspPriority.Items.Add(Me.tsbAddPriority)
+        Me.tspPriority.Items.Add(Me.ToolStripSeparator1)
+        Me.tslResMemberType.Text = "Res Member Type"
+        Me.tspPriority.Items.Add(Me.tslResMemberType)
+        Me.tsbDelPriority.Text = "Del Priority"
+        Me.tsbDelPriority.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
+        Me.tspPriority.Items.Add(Me.tsbDelPriority)
+        Me.btnDownPriority.Text = "Down Priority"
+        Me.btnDownPriority.AutoSize = True
+        place(Me.TpPriority, Me.btnDownPriority, True)
+        Me.btnUpPriority.Text = "Up Priority"
+        Me.btnUpPriority.AutoSize = True
+        place(Me.TpPriority, Me.btnUpPriority, True)
+        Me.Label3.Text = "Subject"
+        Me.Label3.AutoSize = True
+        place(Me.TpPriority, Me.Label3, False)
+        Me.tpPosition.Text = "Position"
+        Me.TCPOACQMain.TabPages.Add(Me.tpPosition)
+        Me.dgvAcqPosition.Size = New Size(900, 280)
+        Me.dgvAcqPosition.AllowUserToAddRows = False
+        Me.dgvAcqPosition.RowHeadersVisible = False
+        Me.dgvAcqPosition.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        place(Me.tpPosition, Me.dgvAcqPosition, True)
+        Me.tpTemplate.Text = "Template"
+        Me.TCPOACQMain.TabPages.Add(Me.tpTemplate)
+        Me.Label6.Text = "Subject"
+        Me.Label6.AutoSize = True
+        place(Me.tpTemplate, Me.Label6, False)
+        Me.txtSubject.Width = 220
+        place(Me.tpTemplate, Me.txtSubject, True)
+        Me.Label4.Text = "txtbody"
+        Me.Label4.AutoSize = True
+        place(Me.tpTemplate, Me.Label4, False)
+        Me.Label7.Text = "txtbody"
+        Me.Label7.AutoSize = True
+        place(Me.tpTemplate, Me.Label7, False)
+        Me.Label8.Text = "txtbody"
+        Me.Label8.AutoSize = True
+        place(Me.tpTemplate, Me.Label8, False)
+        Me.txtbody.Width = 220
+        place(Me.tpTemplate, Me.txtbody, True)
+        Me.txtPatron.Width = 220
+        place(Me.tpTemplate, Me.txtPatron, True)
+        Me.txtfooter.Width = 220
+        place(Me.tpTemplate, Me.txtfooter, True)
+        Me.txtPosition.Width = 220
+        place(Me.tpTemplate, Me.txtPosition, True)
+        Me.Label9.Text = "ACQ Cash Normal"
+        Me.Label9.AutoSize = True
+        place(Me.tpTemplate, Me.Label9, False)
+        Me.tpCashPolicy.Text = "Cash Policy"
+        Me.TCPOACQMain.TabPages.Add(Me.tpCashPolicy)
+        Me.txtACQCashNormal.Width = 220
+        place(Me.tpCashPolicy, Me.txtACQCashNormal, True)
+        Me.lblACQPriorityName.Text = "ACQ Priority Name"
+        Me.lblACQPriorityName.AutoSize = True
+        place(Me.tpCashPolicy, Me.lblACQPriorityName, False)
+        Me.lblACQPriorityDesc.Text = "ACQ Priority Desc"
+        Me.lblACQPriorityDesc.AutoSize = True
+        place(Me.tpCashPolicy, Me.lblACQPriorityDesc, False)
+        Me.txtACQCashMaxLimit.Width = 220
+        place(Me.tpCashPolicy, Me.txtACQCashMaxLimit, True)
+        Me.btnDeleteCashPolicy.Text = "Delete Cash Policy"
+        Me.btnDeleteCashPolicy.AutoSize = True
+        place(Me.tpCashPolicy, Me.btnDeleteCashPolicy, True)
+        Me.btnSaveCashPolicy.Text = "Save Cash Policy"
+        Me.btnSaveCashPolicy.AutoSize = True
+        place(Me.tpCashPolicy, Me.btnSaveCashPolicy, True)
+        Me.Label10.Text = "Max Amount"
+        Me.Label10.AutoSize = True
+        place(Me.tpCashPolicy, Me.Label10, False)
+        Me.Label11.Text = "Max Amount"
+        Me.Label11.AutoSize = True
+        place(Me.tpCashPolicy, Me.Label11, False)
+        Me.Label12.Text = "Max Amount"
+        Me.Label12.AutoSize = True
+        place(Me.tpCashPolicy, Me.Label12, False)
+        Me.tabSubCash.Size = New Size(900, 480)
+        place(Me.tpCashPolicy, Me.tabSubCash, True)
+        Me.tbCash.Text = "Cash"
+        Me.tabSubCash.TabPages.Add(Me.tbCash)
+        Me.tbOrder.Text = "Order"
+        Me.tabSubCash.TabPages.Add(Me.tbOrder)
+        Me.tbRepeat.Text = "Repeat"
+        Me.tabSubCash.TabPages.Add(Me.tbRepeat)
+        Me.lblMaxRepeat.Text = "Max Repeat"
+        Me.lblMaxRepeat.AutoSize = True
+        place(Me.tbRepeat, Me.lblMaxRepeat, False)
+        Me.rbtNotApprove.Text = "Not Approve"
+        Me.rbtNotApprove.AutoSize = True
+        place(Me.tbRepeat, Me.rbtNotApprove, True)
+        Me.Label5.Text = "Max Amount"
+        Me.Label5.AutoSize = True
+        place(Me.tbRepeat, Me.Label5, False)
+        Me.rbtApprove.Text = "Approve"
+        Me.rbtApprove.AutoSize = True
+        place(Me.tbRepeat, Me.rbtApprove, True)
+        Me.txtMaxAmount.Width = 220
+        place(Me.tbRepeat, Me.txtMaxAmount, True)
+        Me.lblMaxrepeat2.Text = "Maxrepeat 2"
+        Me.lblMaxrepeat2.AutoSize = True
+        place(Me.tbRepeat, Me.lblMaxrepeat2, False)
+        Me.btnAddMaxRepeat.Text = "Add Max Repeat"
+        Me.btnAddMaxRepeat.AutoSize = True
+        place(Me.tbRepeat, Me.btnAddMaxRepeat, True)
+        Me.btnDeleteMaxRepeat.Text = "Delete Max Repeat"
+        Me.btnDeleteMaxRepeat.AutoSize = True
+        place(Me.tbRepeat, Me.btnDeleteMaxRepeat, True)
+        Me.Label13.Text = "Approve"
+        Me.Label13.AutoSize = True
+        place(Me.tbRepeat, Me.Label13, False)
+        Me.Label14.Text = "Approve"
+        Me.Label14.AutoSize = True
+        place(Me.tbRepeat, Me.Label14, False)
+        Me.Label16.Text = "Approve"
+        Me.Label16.AutoSize = True
+        place(Me.tbRepeat, Me.Label16, False)
+        Me.rbtorderUse.Text = "rbtorder Use"
+        Me.rbtorderUse.AutoSize = True
+        place(Me.tbRepeat, Me.rbtorderUse, True)
+        Me.rbtOrderNouse.Text = "Order Nouse"
+        Me.rbtOrderNouse.AutoSize = True
+        place(Me.tbRepeat, Me.rbtOrderNouse, True)
+        Me.txtApprove.Width = 220
+        place(Me.tbRepeat, Me.txtApprove, True)
+        Me.txtOrder.Width = 220
+        place(Me.tbRepeat, Me.txtOrder, True)
+        Me.Label17.Text = "Check Box 3"
+        Me.Label17.AutoSize = True
+        place(Me.tbRepeat, Me.Label17, False)
+        Me.Label18.Text = "Check Box 3"
+        Me.Label18.AutoSize = True
+        place(Me.tbRepeat, Me.Label18, False)
+        Me.btnSaveOrder.Text = "Save Order"
+        Me.btnSaveOrder.AutoSize = True
+        place(Me.tbRepeat, Me.btnSaveOrder, True)
+        Me.btnDelOrder.Text = "Del Order"
+        Me.btnDelOrder.AutoSize = True
+        place(Me.tbRepeat, Me.btnDelOrder, True)
+        Me.tbStatus.Text = "Status"
+        Me.tabSubCash.TabPages.Add(Me.tbStatus)
+        Me.CheckBox3.Text = "Check Box 3"
+        Me.CheckBox3.AutoSize = True
+        place(Me.tbStatus, Me.CheckBox3, True)
+        Me.dgvUnselectStatus.Size = New Size(900, 280)
+        Me.dgvUnselectStatus.AllowUserToAddRows = False
+        Me.dgvUnselectStatus.RowHeadersVisible = False
+        Me.dgvUnselectStatus.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        place(Me.tbStatus, Me.dgvUnselectStatus, True)
+        Me.btnUnSelectStatus.Text = "Un Select Status"
+        Me.btnUnSelectStatus.AutoSize = True
+        place(Me.tbStatus, Me.btnUnSelectStatus, True)
+        Me.btnSelectStatus.Text = "Select Status"
+        Me.btnSelectStatus.AutoSize = True
+        place(Me.tbStatus, Me.btnSelectStatus, True)
+        Me.CheckBox4.Text = "Check Box 4"
+        Me.CheckBox4.AutoSize = True
+        place(Me.tbStatus, Me.CheckBox4, True)
+        Me.dgvSelectedStatus.Size = New Size(900, 280)
+        Me.dgvSelectedStatus.AllowUserToAddRows = False
+        Me.dgvSelectedStatus.RowHeadersVisible = False
+        Me.dgvSelectedStatus.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        place(Me.tbStatus, Me.dgvSelectedStatus, True)
+        Me.Label15.Text = "Date Time Start A"
+        Me.Label15.AutoSize = True
+        place(Me.tbStatus, Me.Label15, False)
+        Me.Label21.Text = "Date Time Start A"
+        Me.Label21.AutoSize = True
+        place(Me.tbStatus, Me.Label21, False)
+        Me.Label22.Text = "Date Time Start A"
+        Me.Label22.AutoSize = True
+        place(Me.tbStatus, Me.Label22, False)
+        Me.rbtUseCash.Text = "Use Cash"
+        Me.rbtUseCash.AutoSize = True
+        place(Me.tbStatus, Me.rbtUseCash, True)
+        Me.rbtNouseCash.Text = "Nouse Cash"
+        Me.rbtNouseCash.AutoSize = True
+        place(Me.tbStatus, Me.rbtNouseCash, True)
+        Me.Label23.Text = "Date Time Start A"
+        Me.Label23.AutoSize = True
+        place(Me.tbStatus, Me.Label23, False)
+        Me.tbCycle.Text = "Cycle"
+        Me.tabSubCash.TabPages.Add(Me.tbCycle)
+        Me.btnSuggCycle.Text = "Sugg Cycle"
+        Me.btnSuggCycle.AutoSize = True
+        place(Me.tbCycle, Me.btnSuggCycle, True)
+        Me.Label26.Text = "Date Time Start A"
+        Me.Label26.AutoSize = True
+        place(Me.tbCycle, Me.Label26, False)
+        Me.Label24.Text = "Date Time Start A"
+        Me.Label24.AutoSize = True
+        place(Me.tbCycle, Me.Label24, False)
+        place(Me.tbCycle, Me.DateTimeStartA, True)
+        Me.txtDayPeriodA.Width = 220
+        place(Me.tbCycle, Me.txtDayPeriodA, True)
+        Me.Label25.Text = "Check Box 6"
+        Me.Label25.AutoSize = True
+        place(Me.tbCycle, Me.Label25, False)
+        Me.btnDelCycle.Text = "Del Cycle"
+        Me.btnDelCycle.AutoSize = True
+        place(Me.tbCycle, Me.btnDelCycle, True)
+        Me.btnSaveCycle.Text = "Save Cycle"
+        Me.btnSaveCycle.AutoSize = True
+        place(Me.tbCycle, Me.btnSaveCycle, True)
+        Me.dtgvSugg.Size = New Size(900, 280)
+        Me.dtgvSugg.AllowUserToAddRows = False
+        Me.dtgvSugg.RowHeadersVisible = False
+        Me.dtgvSugg.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        place(Me.tbCycle, Me.dtgvSugg, True)
+        Me.tbClaim.Text = "Claim"
+        Me.tabSubCash.TabPages.Add(Me.tbClaim)
+        Me.cmdDeClaimA.Text = "cmd De Claim A"
+        Me.cmdDeClaimA.AutoSize = True
+        place(Me.tbClaim, Me.cmdDeClaimA, True)
+        Me.cmdAddClaimA.Text = "cmd Add Claim A"
+        Me.cmdAddClaimA.AutoSize = True
+        place(Me.tbClaim, Me.cmdAddClaimA, True)
+        Me.dtgvClaimPolicy.Size = New Size(900, 280)
+        Me.dtgvClaimPolicy.AllowUserToAddRows = False
+        Me.dtgvClaimPolicy.RowHeadersVisible = False
+        Me.dtgvClaimPolicy.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        place(Me.tbClaim, Me.dtgvClaimPolicy, True)
+        Me.tabSubExamine.Size = New Size(900, 480)
+        place(Me.tbClaim, Me.tabSubExamine, True)
+        Me.tbTeamPosition.Text = "Team Position"
+        Me.tabSubExamine.TabPages.Add(Me.tbTeamPosition)
+        Me.tbTeam.Text = "Team"
+        Me.tabSubExamine.TabPages.Add(Me.tbTeam)
+        Me.DataGridViewTextBoxColumn9.HeaderText = "Data Grid View Text Box Column 9"
+        Me.dtgvClaimPolicy.Columns.Add(Me.DataGridViewTextBoxColumn9)
+        Me.Amount.HeaderText = "Amount"
+        Me.dtgvClaimPolicy.Columns.Add(Me.Amount)
+        Me.tbSugPos.Text = "Sug Pos"
+        Me.tabSubExamine.TabPages.Add(Me.tbSugPos)
+        Me.CheckBox6.Text = "Check Box 6"
+        Me.CheckBox6.AutoSize = True
+        place(Me.tbSugPos, Me.CheckBox6, True)
+        Me.dgvSelectedSugPosition.Size = New Size(900, 280)
+        Me.dgvSelectedSugPosition.AllowUserToAddRows = False
+        Me.dgvSelectedSugPosition.RowHeadersVisible = False
+        Me.dgvSelectedSugPosition.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        place(Me.tbSugPos, Me.dgvSelectedSugPosition, True)
+        Me.dgvExamineInTeam.Size = New Size(900, 280)
+        Me.dgvExamineInTeam.AllowUserToAddRows = False
+        Me.dgvExamineInTeam.RowHeadersVisible = False
+        Me.dgvExamineInTeam.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        place(Me.tbSugPos, Me.dgvExamineInTeam, True)
+        Me.ToolStrip3.Dock = DockStyle.Top
+        Me.tbSugPos.Controls.Add(Me.ToolStrip3)
+        Me.ToolStripButton3.Text = "Tool Strip Button 3"
+        Me.ToolStripButton3.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
+        Me.ToolStrip3.Items.Add(Me.ToolStripButton3)
+        Me.ToolStripLabel1.Text = "Tool Strip Label 1"
+        Me.ToolStrip3.Items.Add(Me.ToolStripLabel1)
+        Me.ToolStrip5.Dock = DockStyle.Top
+        Me.tbSugPos.Controls.Add(Me.ToolStrip5)
+        Me.ToolStripButton4.Text = "Tool Strip Button 4"
+        Me.ToolStripButton4.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
+        Me.ToolStrip5.Items.Add(Me.ToolStripButton4)
+        Me.ToolStrip5.Items.Add(Me.ToolStripSeparator2)
+        Me.ToolStripLabel5.Text = "Tool Strip Label 5"
+        Me.ToolStrip5.Items.Add(Me.ToolStripLabel5)
+        Me.ToolStripButton6.Text = "Tool Strip Button 6"
+        Me.ToolStripButton6.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
+        Me.ToolStrip5.Items.Add(Me.ToolStripButton6)
+        Me.dgvDocList.Size = New Size(900, 280)
+        Me.dgvDocList.AllowUserToAddRows = False
+        Me.dgvDocList.RowHeadersVisible = False
+        Me.dgvDocList.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        place(Me.tbSugPos, Me.dgvDocList, True)
+        Me.Label35.Text = "Claim Period"
+        Me.Label35.AutoSize = True
+        place(Me.tbSugPos, Me.Label35, False)
+        Me.Label37.Text = "Claim Period"
+        Me.Label37.AutoSize = True
+        place(Me.tbSugPos, Me.Label37, False)
+        Me.txtClaimPeriod.Width = 220
+        place(Me.tbSugPos, Me.txtClaimPeriod, True)
+        Me.Label36.Text = "MAXTIMESA"
+        Me.Label36.AutoSize = True
+        place(Me.tbSugPos, Me.Label36, False)
+        Me.Label27.Text = "MAXTIMESA"
+        Me.Label27.AutoSize = True
+        place(Me.tbSugPos, Me.Label27, False)
+        Me.txtMAXTIMESA.Width = 220
+        place(Me.tbSugPos, Me.txtMAXTIMESA, True)
+        Me.Label28.Text = "Doc Name"
+        Me.Label28.AutoSize = True
+        place(Me.tbSugPos, Me.Label28, False)
+        Me.BtnClamOk.Text = "Clam Ok"
+        Me.BtnClamOk.AutoSize = True
+        place(Me.tbSugPos, Me.BtnClamOk, True)
+        Me.Label38.Text = "Doc Name"
+        Me.Label38.AutoSize = True
+        place(Me.tbSugPos, Me.Label38, False)
+        Me.txtDocName.Width = 220
+        place(Me.tbSugPos, Me.txtDocName, True)
+        Me.Label39.Text = "Tel"
+        Me.Label39.AutoSize = True
+        place(Me.tbSugPos, Me.Label39, False)
+        Me.btnClearCycle.Text = "Clear Cycle"
+        Me.btnClearCycle.AutoSize = True
+        place(Me.tbSugPos, Me.btnClearCycle, True)
+        Me.txtTel.Width = 220
+        place(Me.tbSugPos, Me.txtTel, True)
+        Me.txtFax.Width = 220
+        place(Me.tbSugPos, Me.txtFax, True)
+        Me.Label40.Text = "Doc Lang"
+        Me.Label40.AutoSize = True
+        place(Me.tbSugPos, Me.Label40, False)
+        Me.Label41.Text = "Doc Lang"
+        Me.Label41.AutoSize = True
+        place(Me.tbSugPos, Me.Label41, False)
+        Me.ToolStrip4.Dock = DockStyle.Top
+        Me.tbSugPos.Controls.Add(Me.ToolStrip4)
+        Me.tsbAddPosition.Text = "Add Position"
+        Me.tsbAddPosition.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
+        Me.ToolStrip4.Items.Add(Me.tsbAddPosition)
+        Me.ToolStripLabel4.Text = "Tool Strip Label 4"
+        Me.ToolStrip4.Items.Add(Me.ToolStripLabel4)
+        Me.Label42.Text = "Doc Lang"
+        Me.Label42.AutoSize = True
+        place(Me.tbSugPos, Me.Label42, False)
+        Me.cmbDocLang.Width = 220
+        place(Me.tbSugPos, Me.cmbDocLang, True)
+        Me.Label43.Text = "Doc Type"
+        Me.Label43.AutoSize = True
+        place(Me.tbSugPos, Me.Label43, False)
+        Me.cmbDocType.Width = 220
+        place(Me.tbSugPos, Me.cmbDocType, True)
+        Me.ToolStrip1.Dock = DockStyle.Top
+        Me.tbSugPos.Controls.Add(Me.ToolStrip1)
+        Me.ToolStripButton1.Text = "Tool Strip Button 1"
+        Me.ToolStripButton1.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
+        Me.ToolStrip1.Items.Add(Me.ToolStripButton1)
+        Me.DataGridViewCheckBoxColumn1.HeaderText = "Data Grid View Check Box Column 1"
+        Me.dgvDocList.Columns.Add(Me.DataGridViewCheckBoxColumn1)
+        Me.DataGridViewTextBoxColumn1.HeaderText = "Data Grid View Text Box Column 1"
+        Me.dgvDocList.Columns.Add(Me.DataGridViewTextBoxColumn1)
+        Me.DataGridViewTextBoxColumn2.HeaderText = "Data Grid View Text Box Column 2"
+        Me.dgvDocList.Columns.Add(Me.DataGridViewTextBoxColumn2)
+        Me.LANGCODE.HeaderText = "LANGCODE"
+        Me.dgvDocList.Columns.Add(Me.LANGCODE)
+        Me.DataGridViewCheckBoxColumn2.HeaderText = "Data Grid View Check Box Column 2"
+        Me.dgvDocList.Columns.Add(Me.DataGridViewCheckBoxColumn2)
+        Me.DataGridViewTextBoxColumn4.HeaderText = "Data Grid View Text Box Column 4"
+        Me.dgvDocList.Columns.Add(Me.DataGridViewTextBoxColumn4)
+        Me.SELECTEDLANGNAMETHAI.HeaderText = "SELECTEDLANGNAMETHAI"
+        Me.dgvDocList.Columns.Add(Me.SELECTEDLANGNAMETHAI)
+        Me.SELECTEDLANGCODE.HeaderText = "SELECTEDLANGCODE"
+        Me.dgvDocList.Columns.Add(Me.SELECTEDLANGCODE)
+        Me.DataGridViewCheckBoxColumn8.HeaderText = "Data Grid View Check Box Column 8"
+        Me.dgvDocList.Columns.Add(Me.DataGridViewCheckBoxColumn8)
+        Me.DataGridViewTextBoxColumn10.HeaderText = "Data Grid View Text Box Column 10"
+        Me.dgvDocList.Columns.Add(Me.DataGridViewTextBoxColumn10)
+        Me.DataGridViewTextBoxColumn12.HeaderText = "Data Grid View Text Box Column 12"
+        Me.dgvDocList.Columns.Add(Me.DataGridViewTextBoxColumn12)
+        Me.ColEXCTEAMID.HeaderText = "EXCTEAMID"
+        Me.ColEXCTEAMID.DataPropertyName = "excteamid"
+        Me.dgvDocList.Columns.Add(Me.ColEXCTEAMID)
+        Me.ColDEFAULTFLAG.HeaderText = "DEFAULTFLAG"
+        Me.ColDEFAULTFLAG.DataPropertyName = "defaultflag"
+        Me.dgvDocList.Columns.Add(Me.ColDEFAULTFLAG)
+        Me.ColUSEFLAG.HeaderText = "USEFLAG"
+        Me.ColUSEFLAG.DataPropertyName = "useflag"
+        Me.dgvDocList.Columns.Add(Me.ColUSEFLAG)
+        Me.DataGridViewImageColumn7.HeaderText = "Data Grid View Image Column 7"
+        Me.dgvDocList.Columns.Add(Me.DataGridViewImageColumn7)
+        Me.DataGridViewImageColumn8.HeaderText = "Data Grid View Image Column 8"
+        Me.dgvDocList.Columns.Add(Me.DataGridViewImageColumn8)
+        Me.DataGridViewTextBoxColumn17.HeaderText = "Data Grid View Text Box Column 17"
+        Me.dgvDocList.Columns.Add(Me.DataGridViewTextBoxColumn17)
+        Me.DataGridViewTextBoxColumn18.HeaderText = "Data Grid View Text Box Column 18"
+        Me.dgvDocList.Columns.Add(Me.DataGridViewTextBoxColumn18)
+        Me.DataGridViewTextBoxColumn19.HeaderText = "Data Grid View Text Box Column 19"
+        Me.dgvDocList.Columns.Add(Me.DataGridViewTextBoxColumn19)
+        Me.DataGridViewCheckBoxColumn6.HeaderText = "Data Grid View Check Box Column 6"
+        Me.dgvDocList.Columns.Add(Me.DataGridViewCheckBoxColumn6)
+        Me.DataGridViewTextBoxColumn8.HeaderText = "Data Grid View Text Box Column 8"
+        Me.dgvDocList.Columns.Add(Me.DataGridViewTextBoxColumn8)
+        Me.ColPCSDETAILTHAI.HeaderText = "PCSDETAILTHAI"
+        Me.ColPCSDETAILTHAI.DataPropertyName = "pcsdetailthai"
+        Me.dgvDocList.Columns.Add(Me.ColPCSDETAILTHAI)
+        Me.ColPCSID.HeaderText = "PCSID"
+        Me.ColPCSID.DataPropertyName = "pcsid"
+        Me.dgvDocList.Columns.Add(Me.ColPCSID)
+        Me.DataGridViewCheckBoxColumn7.HeaderText = "Data Grid View Check Box Column 7"
+        Me.dgvDocList.Columns.Add(Me.DataGridViewCheckBoxColumn7)
+        Me.DataGridViewTextBoxColumn11.HeaderText = "Data Grid View Text Box Column 11"
+        Me.dgvDocList.Columns.Add(Me.DataGridViewTextBoxColumn11)
+        Me.ColPCSDETAILTHAI2.HeaderText = "PCSDETAILTHAI2"
+        Me.ColPCSDETAILTHAI2.DataPropertyName = "pcsdetailthai2"
+        Me.dgvDocList.Columns.Add(Me.ColPCSDETAILTHAI2)
+        Me.ColPCSID2.HeaderText = "PCSID2"
+        Me.ColPCSID2.DataPropertyName = "pcsid2"
+        Me.dgvDocList.Columns.Add(Me.ColPCSID2)
+        Me.tabSubDoc.Size = New Size(900, 480)
+        place(Me.tbSugPos, Me.tabSubDoc, True)
+        Me.TabPage1.Text = "Page 1"
+        Me.tabSubDoc.TabPages.Add(Me.TabPage1)
+        Me.TabPage2.Text = "Page 2"
+        Me.tabSubDoc.TabPages.Add(Me.TabPage2)
+        Me.tbSerial.Text = "Serial"
+        Me.tabSubDoc.TabPages.Add(Me.tbSerial)
+        Me.Label44.Text = "Doc Location"
+        Me.Label44.AutoSize = True
+        place(Me.tbSerial, Me.Label44, False)
+        Me.cmbDocLocation.Width = 220
+        place(Me.tbSerial, Me.cmbDocLocation, True)
+        Me.btnAddDocLocation.Text = "Add Doc Location"
+        Me.btnAddDocLocation.AutoSize = True
+        place(Me.tbSerial, Me.btnAddDocLocation, True)
+        place(Me.tbSerial, Me.nFontsize, True)
+        Me.btnFont.Text = "Font"
+        Me.btnFont.AutoSize = True
+        place(Me.tbSerial, Me.btnFont, True)
+        Me.txtFontname.Width = 220
+        place(Me.tbSerial, Me.txtFontname, True)
+        Me.Label45.Text = "n Logo Height"
+        Me.Label45.AutoSize = True
+        place(Me.tbSerial, Me.Label45, False)
+        Me.Label46.Text = "n Logo Height"
+        Me.Label46.AutoSize = True
+        place(Me.tbSerial, Me.Label46, False)
+        Me.Label47.Text = "n Logo Height"
+        Me.Label47.AutoSize = True
+        place(Me.tbSerial, Me.Label47, False)
+        Me.Label48.Text = "n Logo Height"
+        Me.Label48.AutoSize = True
+        place(Me.tbSerial, Me.Label48, False)
+        Me.Label49.Text = "n Logo Height"
+        Me.Label49.AutoSize = True
+        place(Me.tbSerial, Me.Label49, False)
+        place(Me.tbSerial, Me.nLogoHeight, True)
+        place(Me.tbSerial, Me.nLogoWidth, True)
+        Me.Label50.Text = "n Page W"
+        Me.Label50.AutoSize = True
+        place(Me.tbSerial, Me.Label50, False)
+        Me.pbLogo.Size = New Size(120, 90)
+        place(Me.tbSerial, Me.pbLogo, True)
+        Me.tsControl.Dock = DockStyle.Top
+        Me.tbSerial.Controls.Add(Me.tsControl)
+        Me.a_left.Text = "a left"
+        Me.a_left.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
+        Me.tsControl.Items.Add(Me.a_left)
+        Me.a_center.Text = "a center"
+        Me.a_center.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
+        Me.tsControl.Items.Add(Me.a_center)
+        Me.a_right.Text = "a right"
+        Me.a_right.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
+        Me.tsControl.Items.Add(Me.a_right)
+        Me.tsControl.Items.Add(Me.ToolStripSeparator3)
+        Me.bold.Text = "bold"
+        Me.bold.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
+        Me.tsControl.Items.Add(Me.bold)
+        Me.italic.Text = "italic"
+        Me.italic.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
+        Me.tsControl.Items.Add(Me.italic)
+        Me.underline.Text = "underline"
+        Me.underline.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
+        Me.tsControl.Items.Add(Me.underline)
+        Me.undo.Text = "undo"
+        Me.undo.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
+        Me.tsControl.Items.Add(Me.undo)
+        Me.btnCancel.Text = "Cancel"
+        Me.btnCancel.AutoSize = True
+        place(Me.tbSerial, Me.btnCancel, True)
+        Me.btnSave.Text = "Save"
+        Me.btnSave.AutoSize = True
+        place(Me.tbSerial, Me.btnSave, True)
+        Me.tsControl.Items.Add(Me.ToolStripSeparator4)
+        Me.ToolStripLabel2.Text = "Tool Strip Label 2"
+        Me.tsControl.Items.Add(Me.ToolStripLabel2)
+        Me.tsControl.Items.Add(Me.tsbfontsize)
+        Me.Label51.Text = "n Page W"
+        Me.Label51.AutoSize = True
+        place(Me.tbSerial, Me.Label51, False)
+        Me.Label52.Text = "n Page W"
+        Me.Label52.AutoSize = True
+        place(Me.tbSerial, Me.Label52, False)
+        Me.Label53.Text = "n Page W"
+        Me.Label53.AutoSize = True
+        place(Me.tbSerial, Me.Label53, False)
+        Me.Label57.Text = "n Page W"
+        Me.Label57.AutoSize = True
+        place(Me.tbSerial, Me.Label57, False)
+        Me.Label58.Text = "n Page W"
+        Me.Label58.AutoSize = True
+        place(Me.tbSerial, Me.Label58, False)
+        Me.Label54.Text = "n Page W"
+        Me.Label54.AutoSize = True
+        place(Me.tbSerial, Me.Label54, False)
+        Me.Label55.Text = "n Page W"
+        Me.Label55.AutoSize = True
+        place(Me.tbSerial, Me.Label55, False)
+        Me.Label56.Text = "n Page W"
+        Me.Label56.AutoSize = True
+        place(Me.tbSerial, Me.Label56, False)
+        Me.Label59.Text = "n Page W"
+        Me.Label59.AutoSize = True
+        place(Me.tbSerial, Me.Label59, False)
+        Me.Label60.Text = "n Page W"
+        Me.Label60.AutoSize = True
+        place(Me.tbSerial, Me.Label60, False)
+        place(Me.tbSerial, Me.nPageW, True)
+        place(Me.tbSerial, Me.nPageH, True)
+        place(Me.tbSerial, Me.nEnvelopeW, True)
+        place(Me.tbSerial, Me.nEnvelopeH, True)
+        Me.Label61.Text = "n En Size"
+        Me.Label61.AutoSize = True
+        place(Me.tbSerial, Me.Label61, False)
+        place(Me.tbSerial, Me.nEnSize, True)
+        Me.txtEnFont.Width = 220
+        place(Me.tbSerial, Me.txtEnFont, True)
+        Me.Label63.Text = "Serial Extend"
+        Me.Label63.AutoSize = True
+        place(Me.tbSerial, Me.Label63, False)
+        Me.Label62.Text = "Serial Extend"
+        Me.Label62.AutoSize = True
+        place(Me.tbSerial, Me.Label62, False)
+        Me.Label64.Text = "Serial Extend"
+        Me.Label64.AutoSize = True
+        place(Me.tbSerial, Me.Label64, False)
+        Me.btnEnFont.Text = "En Font"
+        Me.btnEnFont.AutoSize = True
+        place(Me.tbSerial, Me.btnEnFont, True)
+        Me.TabControl1.Size = New Size(900, 480)
+        place(Me.tbSerial, Me.TabControl1, True)
+        Me.TabPage3.Text = "Page 3"
+        Me.TabControl1.TabPages.Add(Me.TabPage3)
+        Me.btnDelExted.Text = "Del Exted"
+        Me.btnDelExted.AutoSize = True
+        place(Me.TabPage3, Me.btnDelExted, True)
+        Me.btnSaveExtend.Text = "Save Extend"
+        Me.btnSaveExtend.AutoSize = True
+        place(Me.TabPage3, Me.btnSaveExtend, True)
+        Me.Label68.Text = "Serial Extend"
+        Me.Label68.AutoSize = True
+        place(Me.TabPage3, Me.Label68, False)
+        Me.txtSerialExtend.Width = 220
+        place(Me.TabPage3, Me.txtSerialExtend, True)
+        Me.Label69.Text = "D CODE5"
+        Me.Label69.AutoSize = True
+        place(Me.TabPage3, Me.Label69, False)
+        Me.Label70.Text = "D CODE5"
+        Me.Label70.AutoSize = True
+        place(Me.TabPage3, Me.Label70, False)
+        Me.TabPage5.Text = "Page 5"
+        Me.TabControl1.TabPages.Add(Me.TabPage5)
+        Me.btnSaveSource.Text = "Save Source"
+        Me.btnSaveSource.AutoSize = True
+        place(Me.TabPage5, Me.btnSaveSource, True)
+        Me.btnDelSource.Text = "Del Source"
+        Me.btnDelSource.AutoSize = True
+        place(Me.TabPage5, Me.btnDelSource, True)
+        Me.Label71.Text = "D CODE5"
+        Me.Label71.AutoSize = True
+        place(Me.TabPage5, Me.Label71, False)
+        Me.Label72.Text = "D CODE5"
+        Me.Label72.AutoSize = True
+        place(Me.TabPage5, Me.Label72, False)
+        Me.Label73.Text = "D CODE5"
+        Me.Label73.AutoSize = True
+        place(Me.TabPage5, Me.Label73, False)
+        Me.Label74.Text = "D CODE5"
+        Me.Label74.AutoSize = True
+        place(Me.TabPage5, Me.Label74, False)
+        Me.Label75.Text = "D CODE5"
+        Me.Label75.AutoSize = True
+        place(Me.TabPage5, Me.Label75, False)
+        Me.Label76.Text = "D CODE5"
+        Me.Label76.AutoSize = True
+        place(Me.TabPage5, Me.Label76, False)
+        Me.Label77.Text = "D CODE5"
+        Me.Label77.AutoSize = True
+        place(Me.TabPage5, Me.Label77, False)
+        Me.Label78.Text = "D CODE5"
+        Me.Label78.AutoSize = True
+        place(Me.TabPage5, Me.Label78, False)
+        Me.Label79.Text = "D CODE5"
+        Me.Label79.AutoSize = True
+        place(Me.TabPage5, Me.Label79, False)
+        Me.Label80.Text = "D CODE5"
+        Me.Label80.AutoSize = True
+        place(Me.TabPage5, Me.Label80, False)
+        Me.Label81.Text = "D CODE5"
+        Me.Label81.AutoSize = True
+        place(Me.TabPage5, Me.Label81, False)
+        Me.Label82.Text = "D CODE5"
+        Me.Label82.AutoSize = True
+        place(Me.TabPage5, Me.Label82, False)
+        Me.Label83.Text = "D CODE5"
+        Me.Label83.AutoSize = True
+        place(Me.TabPage5, Me.Label83, False)
+        Me.Label84.Text = "D CODE5"
+        Me.Label84.AutoSize = True
+        place(Me.TabPage5, Me.Label84, False)
+        Me.D_CODE5.Width = 220
+        place(Me.TabPage5, Me.D_CODE5, True)
+        Me.D_CODE6.Width = 220
+        place(Me.TabPage5, Me.D_CODE6, True)
+        Me.D_CODE3.Width = 220
+        place(Me.TabPage5, Me.D_CODE3, True)
+        Me.D_CODE1.Width = 220
+        place(Me.TabPage5, Me.D_CODE1, True)
+        Me.D_CODE7.Width = 220
+        place(Me.TabPage5, Me.D_CODE7, True)
+        Me.D_CODE9.Width = 220
+        place(Me.TabPage5, Me.D_CODE9, True)
+        Me.D_CODE11.Width = 220
+        place(Me.TabPage5, Me.D_CODE11, True)
+        Me.D_CODE13.Width = 220
+        place(Me.TabPage5, Me.D_CODE13, True)
+        Me.D_CODE4.Width = 220
+        place(Me.TabPage5, Me.D_CODE4, True)
+        Me.D_CODE2.Width = 220
+        place(Me.TabPage5, Me.D_CODE2, True)
+        Me.D_CODE8.Width = 220
+        place(Me.TabPage5, Me.D_CODE8, True)
+        Me.D_CODE10.Width = 220
+        place(Me.TabPage5, Me.D_CODE10, True)
+        Me.D_CODE12.Width = 220
+        place(Me.TabPage5, Me.D_CODE12, True)
+        Me.D_CODE14.Width = 220
+        place(Me.TabPage5, Me.D_CODE14, True)
+        Me.TabPage6.Text = "Page 6"
+        Me.TabControl1.TabPages.Add(Me.TabPage6)
+        Me.CheckBox5.Text = "Check Box 5"
+        Me.CheckBox5.AutoSize = True
+        place(Me.TabPage6, Me.CheckBox5, True)
+        Me.dgvCause.Size = New Size(900, 280)
+        Me.dgvCause.AllowUserToAddRows = False
+        Me.dgvCause.RowHeadersVisible = False
+        Me.dgvCause.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        place(Me.TabPage6, Me.dgvCause, True)
+        Me.ToolStrip2.Dock = DockStyle.Top
+        Me.TabPage6.Controls.Add(Me.ToolStrip2)
+        Me.DataGridViewImageColumn2.HeaderText = "Data Grid View Image Column 2"
+        Me.dgvCause.Columns.Add(Me.DataGridViewImageColumn2)
+        Me.POSITIONID.HeaderText = "POSITIONID"
+        Me.dgvAcqPosition.Columns.Add(Me.POSITIONID)
+        Me.DataGridViewCheckBoxColumn11.HeaderText = "Data Grid View Check Box Column 11"
+        Me.dgvCause.Columns.Add(Me.DataGridViewCheckBoxColumn11)
+        Me.DataGridViewTextBoxColumn16.HeaderText = "Data Grid View Text Box Column 16"
+        Me.dgvCause.Columns.Add(Me.DataGridViewTextBoxColumn16)
+        Me.DataGridViewTextBoxColumn21.HeaderText = "Data Grid View Text Box Column 21"
+        Me.dgvCause.Columns.Add(Me.DataGridViewTextBoxColumn21)
+        Me.ColEXCTEAMID1.HeaderText = "EXCTEAMID1"
+        Me.ColEXCTEAMID1.DataPropertyName = "excteamid1"
+        Me.dgvExaimeTeam.Columns.Add(Me.ColEXCTEAMID1)
+        Me.DataGridViewTextBoxColumn23.HeaderText = "Data Grid View Text Box Column 23"
+        Me.dgvCause.Columns.Add(Me.DataGridViewTextBoxColumn23)
+        Me.DataGridViewTextBoxColumn24.HeaderText = "Data Grid View Text Box Column 24"
+        Me.dgvCause.Columns.Add(Me.DataGridViewTextBoxColumn24)
+        Me.DataGridViewImageColumn12.HeaderText = "Data Grid View Image Column 12"
+        Me.dgvCause.Columns.Add(Me.DataGridViewImageColumn12)
+        Me.DataGridViewImageColumn13.HeaderText = "Data Grid View Image Column 13"
+        Me.dgvCause.Columns.Add(Me.DataGridViewImageColumn13)
+        Me.DataGridViewCheckBoxColumn4.HeaderText = "Data Grid View Check Box Column 4"
+        Me.dgvCause.Columns.Add(Me.DataGridViewCheckBoxColumn4)
+        Me.DataGridViewTextBoxColumn6.HeaderText = "Data Grid View Text Box Column 6"
+        Me.dgvCause.Columns.Add(Me.DataGridViewTextBoxColumn6)
+        Me.DOCNAME.HeaderText = "DOCNAME"
+        Me.dgvCause.Columns.Add(Me.DOCNAME)
+        Me.TYPENAME.HeaderText = "TYPENAME"
+        Me.dgvCause.Columns.Add(Me.TYPENAME)
+        Me.DOCID.HeaderText = "DOCID"
+        Me.dgvDocList.Columns.Add(Me.DOCID)
+        Me.Coldoctype.HeaderText = "Coldoctype"
+        Me.Coldoctype.DataPropertyName = "doctype"
+        Me.dgvCause.Columns.Add(Me.Coldoctype)
+        Me.DataGridViewImageColumn3.HeaderText = "Data Grid View Image Column 3"
+        Me.dgvCause.Columns.Add(Me.DataGridViewImageColumn3)
+        Me.ColNo.HeaderText = "No"
+        Me.ColNo.DataPropertyName = "no"
+        Me.dtgvSugg.Columns.Add(Me.ColNo)
+        Me.ColStartDate.HeaderText = "Start Date"
+        Me.ColStartDate.DataPropertyName = "startdate"
+        Me.dgvCause.Columns.Add(Me.ColStartDate)
+        Me.ColEndDate.HeaderText = "End Date"
+        Me.ColEndDate.DataPropertyName = "enddate"
+        Me.dgvCause.Columns.Add(Me.ColEndDate)
+        Me.Coldescription.HeaderText = "Coldescription"
+        Me.Coldescription.DataPropertyName = "description"
+        Me.dgvCause.Columns.Add(Me.Coldescription)
+        Me.Colstart.HeaderText = "Colstart"
+        Me.Colstart.DataPropertyName = "start"
+        Me.dgvCause.Columns.Add(Me.Colstart)
+        Me.Colend.HeaderText = "Colend"
+        Me.Colend.DataPropertyName = "end"
+        Me.dgvCause.Columns.Add(Me.Colend)
+        Me.Colcycid.HeaderText = "Colcycid"
+        Me.Colcycid.DataPropertyName = "cycid"
+        Me.dtgvSugg.Columns.Add(Me.Colcycid)
+        Me.Colcycleedit.HeaderText = "Colcycleedit"
+        Me.dgvCause.Columns.Add(Me.Colcycleedit)
+        Me.DataGridViewCheckBoxColumn5.HeaderText = "Data Grid View Check Box Column 5"
+        Me.dgvCause.Columns.Add(Me.DataGridViewCheckBoxColumn5)
+        Me.DataGridViewTextBoxColumn7.HeaderText = "Data Grid View Text Box Column 7"
+        Me.dgvCause.Columns.Add(Me.DataGridViewTextBoxColumn7)
+        Me.Colcausethai.HeaderText = "Colcausethai"
+        Me.Colcausethai.DataPropertyName = "causethai"
+        Me.dgvCause.Columns.Add(Me.Colcausethai)
+        Me.Colcauseeng.HeaderText = "Colcauseeng"
+        Me.Colcauseeng.DataPropertyName = "causeeng"
+        Me.dgvCause.Columns.Add(Me.Colcauseeng)
+        Me.Colcauseid.HeaderText = "Colcauseid"
+        Me.Colcauseid.DataPropertyName = "causeid"
+        Me.dgvCause.Columns.Add(Me.Colcauseid)
+        Me.Column2.HeaderText = "Column 2"
+        Me.dgvCause.Columns.Add(Me.Column2)
+        Me.DataGridViewImageColumn4.HeaderText = "Data Grid View Image Column 4"
+        Me.dgvCause.Columns.Add(Me.DataGridViewImageColumn4)
+        Me.checkUnSelectMattype.HeaderText = "check Un Select Mattype"
+        Me.dgvCause.Columns.Add(Me.checkUnSelectMattype)
+        Me.MatTypeNo.HeaderText = "Mat Type No"
+        Me.dgvCause.Columns.Add(Me.MatTypeNo)
+        Me.MatTypeName.HeaderText = "Mat Type Name"
+        Me.dgvCause.Columns.Add(Me.MatTypeName)
+        Me.MatTypeID.HeaderText = "Mat Type ID"
+        Me.dgvCause.Columns.Add(Me.MatTypeID)
+        Me.SelectedMatChk.HeaderText = "Selected Mat Chk"
+        Me.dgvCause.Columns.Add(Me.SelectedMatChk)
+        Me.SelectMatTypeNo.HeaderText = "Select Mat Type No"
+        Me.dgvCause.Columns.Add(Me.SelectMatTypeNo)
+        Me.SelectedMatTypeName.HeaderText = "Selected Mat Type Name"
+        Me.dgvCause.Columns.Add(Me.SelectedMatTypeName)
+        Me.SelectedMatTypeID.HeaderText = "Selected Mat Type ID"
+        Me.dgvCause.Columns.Add(Me.SelectedMatTypeID)
+        Me.check.HeaderText = "check"
+        Me.dgvCause.Columns.Add(Me.check)
+        Me.DataGridViewTextBoxColumn3.HeaderText = "Data Grid View Text Box Column 3"
+        Me.dgvCause.Columns.Add(Me.DataGridViewTextBoxColumn3)
+        Me.PRIONAME.HeaderText = "PRIONAME"
+        Me.dgvPriority.Columns.Add(Me.PRIONAME)
+        Me.PRIONAMEENG.HeaderText = "PRIONAMEENG"
+        Me.dgvCause.Columns.Add(Me.PRIONAMEENG)
+        Me.PrioDesc.HeaderText = "Prio Desc"
+        Me.dgvCause.Columns.Add(Me.PrioDesc)
+        Me.PRIOID.HeaderText = "PRIOID"
+        Me.dgvPriority.Columns.Add(Me.PRIOID)
+        Me.edit.HeaderText = "edit"
+        Me.dgvCause.Columns.Add(Me.edit)
+        Me.Del.HeaderText = "Del"
+        Me.dgvCause.Columns.Add(Me.Del)
+        Me.DataGridViewCheckBoxColumn9.HeaderText = "Data Grid View Check Box Column 9"
+        Me.dgvCause.Columns.Add(Me.DataGridViewCheckBoxColumn9)
+        Me.DataGridViewTextBoxColumn14.HeaderText = "Data Grid View Text Box Column 14"
+        Me.dgvCause.Columns.Add(Me.DataGridViewTextBoxColumn14)
+        Me.colpositionname.HeaderText = "colpositionname"
+        Me.colpositionname.DataPropertyName = "positionname"
+        Me.dgvCause.Columns.Add(Me.colpositionname)
+        Me.Colpositionid.HeaderText = "Colpositionid"
+        Me.Colpositionid.DataPropertyName = "positionid"
+        Me.dgvSelectedSugPosition.Columns.Add(Me.Colpositionid)
+        Me.Collocationid.HeaderText = "Collocationid"
+        Me.Collocationid.DataPropertyName = "locationid"
+        Me.dgvCause.Columns.Add(Me.Collocationid)
+        Me.Column1.HeaderText = "Column 1"
+        Me.dgvCause.Columns.Add(Me.Column1)
+        Me.DataGridViewCheckBoxColumn10.HeaderText = "Data Grid View Check Box Column 10"
+        Me.dgvCause.Columns.Add(Me.DataGridViewCheckBoxColumn10)
+        Me.DataGridViewTextBoxColumn13.HeaderText = "Data Grid View Text Box Column 13"
+        Me.dgvCause.Columns.Add(Me.DataGridViewTextBoxColumn13)
+        Me.DataGridViewTextBoxColumn15.HeaderText = "Data Grid View Text Box Column 15"
+        Me.dgvCause.Columns.Add(Me.DataGridViewTextBoxColumn15)
+        Me.Colepositionid.HeaderText = "Colepositionid"
+        Me.Colepositionid.DataPropertyName = "epositionid"
+        Me.dgvESuggest.Columns.Add(Me.Colepositionid)
+        Me.DataGridViewTextBoxColumn20.HeaderText = "Data Grid View Text Box Column 20"
+        Me.dgvCause.Columns.Add(Me.DataGridViewTextBoxColumn20)
+        Me.DataGridViewImageColumn5.HeaderText = "Data Grid View Image Column 5"
+        Me.dgvCause.Columns.Add(Me.DataGridViewImageColumn5)
+        Me.ToolStrip7.Dock = DockStyle.Top
+        Me.TabPage6.Controls.Add(Me.ToolStrip7)
+        Me.tsbSave.Text = "Save"
+        Me.tsbSave.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
+        Me.ToolStrip7.Items.Add(Me.tsbSave)
+        Me.ToolStrip7.Items.Add(Me.ToolStripSeparator7)
+        Me.ToolStripLabel7.Text = "Tool Strip Label 7"
+        Me.ToolStrip7.Items.Add(Me.ToolStripLabel7)
+        Me.ToolStripButton8.Text = "Tool Strip Button 8"
+        Me.ToolStripButton8.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
+        Me.ToolStrip7.Items.Add(Me.ToolStripButton8)
+        Me.Label1.Text = "Description"
+        Me.Label1.AutoSize = True
+        place(Me.TabPage6, Me.Label1, False)
+        Me.lblDescription.Width = 220
+        place(Me.TabPage6, Me.lblDescription, True)
+        Me.ToolStrip8.Dock = DockStyle.Top
+        Me.TabPage6.Controls.Add(Me.ToolStrip8)
+        Me.tsbAddCurrency.Text = "Add Currency"
+        Me.tsbAddCurrency.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
+        Me.ToolStrip8.Items.Add(Me.tsbAddCurrency)
+        Me.ToolStrip8.Items.Add(Me.ToolStripSeparator8)
+        Me.ToolStripLabel8.Text = "Tool Strip Label 8"
+        Me.ToolStrip8.Items.Add(Me.ToolStripLabel8)
+        Me.tsbEditCurrency.Text = "Edit Currency"
+        Me.tsbEditCurrency.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
+        Me.ToolStrip8.Items.Add(Me.tsbEditCurrency)
+        Me.tsbAddCause.Text = "Add Cause"
+        Me.tsbAddCause.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
+        Me.ToolStrip8.Items.Add(Me.tsbAddCause)
+        Me.ToolStrip8.Items.Add(Me.ToolStripSeparator5)
+        Me.ToolStripLabel3.Text = "Tool Strip Label 3"
+        Me.ToolStrip8.Items.Add(Me.ToolStripLabel3)
+        Me.ToolStripButton5.Text = "Tool Strip Button 5"
+        Me.ToolStripButton5.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
+        Me.ToolStrip8.Items.Add(Me.ToolStripButton5)
+        Me.Button5.Text = "Button 5"
+        Me.Button5.AutoSize = True
+        place(Me.TabPage6, Me.Button5, True)
+        Me.tbCurrency.Text = "Currency"
+        Me.TabControl1.TabPages.Add(Me.tbCurrency)
+        Me.dgvCurrency.Size = New Size(900, 280)
+        Me.dgvCurrency.AllowUserToAddRows = False
+        Me.dgvCurrency.RowHeadersVisible = False
+        Me.dgvCurrency.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        place(Me.tbCurrency, Me.dgvCurrency, True)
+        Me.tbEDB.Text = "EDB"
+        Me.TabControl1.TabPages.Add(Me.tbEDB)
+        Me.TabControl2.Size = New Size(900, 480)
+        place(Me.tbEDB, Me.TabControl2, True)
+        Me.TabPage7.Text = "Page 7"
+        Me.TabControl2.TabPages.Add(Me.TabPage7)
+        Me.TabPage8.Text = "Page 8"
+        Me.TabControl2.TabPages.Add(Me.TabPage8)
+        Me.CheckBox7.Text = "Check Box 7"
+        Me.CheckBox7.AutoSize = True
+        place(Me.TabPage8, Me.CheckBox7, True)
+        Me.dgvESuggest.Size = New Size(900, 280)
+        Me.dgvESuggest.AllowUserToAddRows = False
+        Me.dgvESuggest.RowHeadersVisible = False
+        Me.dgvESuggest.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        place(Me.TabPage8, Me.dgvESuggest, True)
+        Me.ToolStrip6.Dock = DockStyle.Top
+        Me.TabPage8.Controls.Add(Me.ToolStrip6)
+        Me.tsbAddESuggest.Text = "Add E Suggest"
+        Me.tsbAddESuggest.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
+        Me.ToolStrip6.Items.Add(Me.tsbAddESuggest)
+        Me.ToolStrip6.Items.Add(Me.ToolStripSeparator6)
+        Me.ToolStripLabel6.Text = "Tool Strip Label 6"
+        Me.ToolStrip6.Items.Add(Me.ToolStripLabel6)
+        Me.ToolStripButton7.Text = "Tool Strip Button 7"
+        Me.ToolStripButton7.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
+        Me.ToolStrip6.Items.Add(Me.ToolStripButton7)
+        Me.Label88.Text = "Warning EDB"
+        Me.Label88.AutoSize = True
+        place(Me.TabPage8, Me.Label88, False)
+        Me.txtWarningEDB.Width = 220
+        place(Me.TabPage8, Me.txtWarningEDB, True)
+        Me.Label89.Text = "Label 89"
+        Me.Label89.AutoSize = True
+        place(Me.TabPage8, Me.Label89, False)
+        Me.Label90.Text = "Label 90"
+        Me.Label90.AutoSize = True
+        place(Me.TabPage8, Me.Label90, False)
+        Me.Button6.Text = "Button 6"
+        Me.Button6.AutoSize = True
+        place(Me.TabPage8, Me.Button6, True)
+        Me.Button8.Text = "Button 8"
+        Me.Button8.AutoSize = True
+        place(Me.TabPage8, Me.Button8, True)
+        Me.DataGridViewImageColumn6.HeaderText = "Data Grid View Image Column 6"
+        Me.dgvESuggest.Columns.Add(Me.DataGridViewImageColumn6)
+        Me.DataGridViewImageColumn9.HeaderText = "Data Grid View Image Column 9"
+        Me.dgvESuggest.Columns.Add(Me.DataGridViewImageColumn9)
+        Me.DataGridViewImageColumn10.HeaderText = "Data Grid View Image Column 10"
+        Me.dgvESuggest.Columns.Add(Me.DataGridViewImageColumn10)
+        Me.DataGridViewImageColumn11.HeaderText = "Data Grid View Image Column 11"
+        Me.dgvESuggest.Columns.Add(Me.DataGridViewImageColumn11)
+        Me.dgvExaimeTeam.Size = New Size(900, 280)
+        Me.dgvExaimeTeam.AllowUserToAddRows = False
+        Me.dgvExaimeTeam.RowHeadersVisible = False
+        Me.dgvExaimeTeam.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        place(Me.TabPage8, Me.dgvExaimeTeam, True)
+        Me.btnSelectLang.Text = "Select Lang"
+        Me.btnSelectLang.AutoSize = True
+        place(Me.TabPage8, Me.btnSelectLang, True)
+        Me.lblSplit.Text = "Split"
+        Me.lblSplit.AutoSize = True
+        place(Me.TabPage8, Me.lblSplit, False)
+        Me.imgLst.ImageSize = New Size(16, 16)
+        For i As Integer = 0 To 5 : Me.imgLst.Images.Add(New Bitmap(16, 16)) : Next
+        Me.Label91.Text = "Label 91"
+        Me.Label91.AutoSize = True
+        place(Me.TabPage8, Me.Label91, False)
+        Me.DataGridViewCheckBoxColumn3.HeaderText = "Data Grid View Check Box Column 3"
+        Me.dgvExaimeTeam.Columns.Add(Me.DataGridViewCheckBoxColumn3)
+        Me.DataGridViewTextBoxColumn5.HeaderText = "Data Grid View Text Box Column 5"
+        Me.dgvExaimeTeam.Columns.Add(Me.DataGridViewTextBoxColumn5)
+        Me.POSITIONNAMETHAI.HeaderText = "POSITIONNAMETHAI"
+        Me.dgvAcqPosition.Columns.Add(Me.POSITIONNAMETHAI)
+        Me.POSITIONNAMEENG.HeaderText = "POSITIONNAMEENG"
+        Me.dgvExaimeTeam.Columns.Add(Me.POSITIONNAMEENG)
+        Me.DataGridViewImageColumn1.HeaderText = "Data Grid View Image Column 1"
+        Me.dgvExaimeTeam.Columns.Add(Me.DataGridViewImageColumn1)
+        Me.ToolStripButton9.Text = "Tool Strip Button 9"
+        Me.ToolStripButton9.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
+        Me.ToolStrip6.Items.Add(Me.ToolStripButton9)
+        Me.colCurNo.HeaderText = "Cur No"
+        Me.colCurNo.DataPropertyName = "curno"
+        Me.dgvExaimeTeam.Columns.Add(Me.colCurNo)
+        Me.colCurCountry.HeaderText = "Cur Country"
+        Me.colCurCountry.DataPropertyName = "curcountry"
+        Me.dgvExaimeTeam.Columns.Add(Me.colCurCountry)
+        Me.colCur.HeaderText = "Cur"
+        Me.colCur.DataPropertyName = "cur"
+        Me.dgvExaimeTeam.Columns.Add(Me.colCur)
+        Me.colCurRate.HeaderText = "Cur Rate"
+        Me.colCurRate.DataPropertyName = "currate"
+        Me.dgvExaimeTeam.Columns.Add(Me.colCurRate)
+        Me.colDate.HeaderText = "Date"
+        Me.colDate.DataPropertyName = "date"
+        Me.dgvExaimeTeam.Columns.Add(Me.colDate)
+        Me.colCurID.HeaderText = "Cur ID"
+        Me.colCurID.DataPropertyName = "curid"
+        Me.dgvExaimeTeam.Columns.Add(Me.colCurID)
+        Me.colCurUrl.HeaderText = "Cur Url"
+        Me.colCurUrl.DataPropertyName = "cururl"
+        Me.dgvExaimeTeam.Columns.Add(Me.colCurUrl)
+        pnlBackground.Controls.Add(Me.TCPOACQMain)
+        pnlBackground.Controls.Add(pnlLeft)
+        Me.ClientSize = New Size(1100, 700)
+    End Sub
+End Class

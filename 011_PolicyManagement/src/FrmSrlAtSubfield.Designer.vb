@@ -1,0 +1,163 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FrmSrlAtSubfield
+    Inherits BelsaVik._inheritForm
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmSrlAtSubfield))
+        Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.txtDesc = New System.Windows.Forms.TextBox()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.txtSubfield = New System.Windows.Forms.TextBox()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.rdbAllow = New System.Windows.Forms.RadioButton()
+        Me.rdbNotAllow = New System.Windows.Forms.RadioButton()
+        Me.txtTag = New System.Windows.Forms.TextBox()
+        Me.btnCancel = New System.Windows.Forms.Button()
+        Me.btnSuccess = New System.Windows.Forms.Button()
+        Me.pnlBackground.SuspendLayout()
+        Me.TableLayoutPanel1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'pnlBackground
+        '
+        Me.pnlBackground.Controls.Add(Me.TableLayoutPanel1)
+        Me.pnlBackground.Controls.Add(Me.btnCancel)
+        Me.pnlBackground.Controls.Add(Me.btnSuccess)
+        resources.ApplyResources(Me.pnlBackground, "pnlBackground")
+        '
+        'lblTitle
+        '
+        resources.ApplyResources(Me.lblTitle, "lblTitle")
+        '
+        'TableLayoutPanel1
+        '
+        resources.ApplyResources(Me.TableLayoutPanel1, "TableLayoutPanel1")
+        Me.TableLayoutPanel1.Controls.Add(Me.Label3, 0, 2)
+        Me.TableLayoutPanel1.Controls.Add(Me.txtDesc, 1, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.Label4, 5, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.txtSubfield, 4, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.Label5, 3, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.Label2, 0, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.Label1, 0, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.rdbAllow, 1, 2)
+        Me.TableLayoutPanel1.Controls.Add(Me.rdbNotAllow, 2, 2)
+        Me.TableLayoutPanel1.Controls.Add(Me.txtTag, 1, 0)
+        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
+        '
+        'Label3
+        '
+        resources.ApplyResources(Me.Label3, "Label3")
+        Me.Label3.Name = "Label3"
+        '
+        'txtDesc
+        '
+        resources.ApplyResources(Me.txtDesc, "txtDesc")
+        Me.TableLayoutPanel1.SetColumnSpan(Me.txtDesc, 5)
+        Me.txtDesc.Name = "txtDesc"
+        '
+        'Label4
+        '
+        Me.Label4.ForeColor = System.Drawing.Color.Red
+        resources.ApplyResources(Me.Label4, "Label4")
+        Me.Label4.Name = "Label4"
+        '
+        'txtSubfield
+        '
+        resources.ApplyResources(Me.txtSubfield, "txtSubfield")
+        Me.txtSubfield.Name = "txtSubfield"
+        '
+        'Label5
+        '
+        resources.ApplyResources(Me.Label5, "Label5")
+        Me.Label5.Name = "Label5"
+        '
+        'Label2
+        '
+        resources.ApplyResources(Me.Label2, "Label2")
+        Me.Label2.Name = "Label2"
+        '
+        'Label1
+        '
+        resources.ApplyResources(Me.Label1, "Label1")
+        Me.Label1.Name = "Label1"
+        '
+        'rdbAllow
+        '
+        resources.ApplyResources(Me.rdbAllow, "rdbAllow")
+        Me.rdbAllow.Checked = True
+        Me.rdbAllow.Name = "rdbAllow"
+        Me.rdbAllow.TabStop = True
+        Me.rdbAllow.UseVisualStyleBackColor = True
+        '
+        'rdbNotAllow
+        '
+        resources.ApplyResources(Me.rdbNotAllow, "rdbNotAllow")
+        Me.TableLayoutPanel1.SetColumnSpan(Me.rdbNotAllow, 4)
+        Me.rdbNotAllow.Name = "rdbNotAllow"
+        Me.rdbNotAllow.UseVisualStyleBackColor = True
+        '
+        'txtTag
+        '
+        resources.ApplyResources(Me.txtTag, "txtTag")
+        Me.txtTag.Name = "txtTag"
+        Me.txtTag.ReadOnly = True
+        '
+        'btnCancel
+        '
+        resources.ApplyResources(Me.btnCancel, "btnCancel")
+        Me.btnCancel.Name = "btnCancel"
+        Me.btnCancel.UseVisualStyleBackColor = True
+        '
+        'btnSuccess
+        '
+        resources.ApplyResources(Me.btnSuccess, "btnSuccess")
+        Me.btnSuccess.Name = "btnSuccess"
+        Me.btnSuccess.UseVisualStyleBackColor = True
+        '
+        'FrmSrlAtSubfield
+        '
+        resources.ApplyResources(Me, "$this")
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.Name = "FrmSrlAtSubfield"
+        Me.pnlBackground.ResumeLayout(False)
+        Me.TableLayoutPanel1.ResumeLayout(False)
+        Me.TableLayoutPanel1.PerformLayout()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtDesc As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtSubfield As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents rdbAllow As System.Windows.Forms.RadioButton
+    Friend WithEvents rdbNotAllow As System.Windows.Forms.RadioButton
+    Friend WithEvents txtTag As System.Windows.Forms.TextBox
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
+    Friend WithEvents btnSuccess As System.Windows.Forms.Button
+End Class
