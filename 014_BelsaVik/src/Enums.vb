@@ -562,8 +562,9 @@ Public Enum RecordSource
     Zbib = ZClient
     FromNewTag = UnoinCat
     BibID = Database
-    None
-    Catalog_New
+    ' The MARC editor reloads a record it saved (or rebuilt) from the catalogue as None
+    None = Database
+    Catalog_New = 4
     Catalog_Original
     COLIS
     DC
