@@ -29,6 +29,7 @@ Public Module Session
         Member.Users.OfficerGroup = dt.Rows(0)("offgrpid").ToString
         If Not Member.UserPrivilege.LoadPrivilege(Member.Users.OfficerGroup) Then Throw New InvalidOperationException("no rights for " & username)
         Library.LibConfig.LocationID = db.GetResult("select min(locationid) from lib_location where locationstatus='1'")
+        Library.LibConfig.SubfieldCode = Parameters.getParam("subfieldcode")
         If Not listening Then
             AddHandler Application.ThreadException, Sub(sender, e) Errors.Add(e.Exception)
             listening = True
