@@ -231,7 +231,7 @@ Partial Public NotInheritable Class FrmMarcEditor
                 Dim tag As String = CStr(dgvWorkSheet.CurrentRow.Cells(ColTag.Name).Value)
                 Dim err As String
                 ' A non-empty result is shown as a warning, but the entered tag stays in the cell.
-                err = verify.ip(tag, dgvWorkSheet.CurrentRow.Index, AddressOf CheckExistTag, AddressOf CheckMainEntry, AddressOf CheckSeries)
+                err = verify.ip(tag, CInt(dgvWorkSheet.CurrentRow.Cells(ColLine.Name).Value), AddressOf CheckExistTag, AddressOf CheckMainEntry, AddressOf CheckSeries)
                 If err <> "" Then
                     MessageBox.Show(err, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Else

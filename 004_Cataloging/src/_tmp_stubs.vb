@@ -1,0 +1,3 @@
+Namespace Global.BelsaVik
+    Public Class ClosableTabControl : Inherits TabControl : End Class
+End Namespace
