@@ -1,3 +1,0 @@
-Namespace Global.BelsaVik
-    Public Class ClosableTabControl : Inherits TabControl : End Class
-End Namespace
