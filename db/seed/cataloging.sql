@@ -722,6 +722,7 @@ insert into lib_collection (collectionid, collectioncode, collectioninitial, col
 insert into lib_collection (collectionid, collectioncode, collectioninitial, collectionname, maxid) values ('2', 'REF', 'R', 'อ้างอิง', 0);
 insert into lib_fileurl (groupname, url, download) values ('Book Cover', 'ftp://127.0.0.1/BookCover', 'http://127.0.0.1/BookCover');
 insert into lib_parameter (`key`, value) values ('localidtag', '001');
+insert into lib_parameter (`key`, value) values ('orgcode', 'CL');
 insert into lib_parameter (`key`, value) values ('isParallelSite', 'FALSE');
 insert into lib_parameter (`key`, value) values ('LabelBorder', 'FALSE');
 insert into lib_parameter (`key`, value) values ('DefaultCopy', '1');
