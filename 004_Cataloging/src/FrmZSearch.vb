@@ -201,7 +201,8 @@ Public NotInheritable Class FrmZSearch
         ' started.
         btnSearch.Enabled = False
         ColChk.ReadOnly = True
-        ColChk.HeaderCell = Nothing
+        ' A plain header in place of the select-all box (Mono refuses Nothing, which .NET turns into one).
+        ColChk.HeaderCell = New DataGridViewColumnHeaderCell
         ColChk.HeaderText = " "
     End Sub
 
