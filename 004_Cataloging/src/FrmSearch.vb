@@ -14,6 +14,10 @@ Partial Public NotInheritable Class FrmSearch
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call.
+        ' The query table's header row style, which a localized designer keeps in the resources as
+        ' TableLayoutSettings and Mono does not apply; ptbIns_Click inserts each query row's style
+        ' after it.
+        TableLayoutPanel3.RowStyles.Add(New RowStyle(SizeType.AutoSize))
 
     End Sub
 
