@@ -9,7 +9,7 @@ CREATE TABLE lib_item (
     cirperiodflag NUMBER,
     cnt NUMBER,
     collectionid VARCHAR2(50),
-    controlstatus NUMBER,
+    controlstatus NUMBER DEFAULT 1,
     copy NUMBER,
     copysort VARCHAR2(255),
     countcheckout VARCHAR2(255),
