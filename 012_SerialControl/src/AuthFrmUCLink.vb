@@ -3,7 +3,6 @@ Imports BelsaVik.Progress
 Imports BelsaVik.Common
 Imports BelsaVik.Widget
 Imports BelsaVik.Library
-Imports BelsaVik.Language
 
 Imports Oracle.ManagedDataAccess.Client
 

@@ -1,7 +1,6 @@
 Imports BelsaVik
 Imports BelsaVik.librarayFunction
 Imports BelsaVik.Constant
-Imports BelsaVik.Language
 Imports BelsaVik.LibInterfaceFunction
 Imports BelsaVik.Library
 Imports BelsaVik.Database

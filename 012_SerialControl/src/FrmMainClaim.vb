@@ -105,8 +105,6 @@ Partial Public NotInheritable Class FrmMainClaim
     Private LocationID As String
     Private DA As OracleDataAdapter
     Private rowCount1 As Integer
-    Private Message As String
-    Private Attach As String
     ''' <summary>
     ''' The grid reuses one editing control from cell to cell, so a handler attached through this
     ''' field stays attached until it is removed.

@@ -321,13 +321,14 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
         Next
 
         Dim CustomControl As New AdvancedControl(maxNum)
+        Dim rowMenus As New ab(Nothing) With {.iv = Me, .iu = CustomControl}
 
         ' UpdateCommand and the delete and insert handlers rely on this column order: 0 boolean, 1
         ' Not, 2 field, 3 operator, 4 value, 5 group, 6 delete, 7 insert.
         With TableLayoutPanel3
             .Controls.Add(CustomControl.TextboxBoolean, 0, currentRow)
             AddHandler CustomControl.TextboxBoolean.LostFocus, AddressOf UpdateCommand
-            AddHandler CustomControl.TextboxBoolean.Click, AddressOf cmsBoolean_Click
+            AddHandler CustomControl.TextboxBoolean.Click, AddressOf rowMenus.cmdBoolean_Click
 
             .Controls.Add(CustomControl.CheckboxNot, 1, currentRow)
             AddHandler CustomControl.CheckboxNot.CheckedChanged, AddressOf UpdateCommand
@@ -335,19 +336,19 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
             .Controls.Add(CustomControl.TextboxField, 2, currentRow)
             AddHandler CustomControl.TextboxField.LostFocus, AddressOf UpdateCommand
 
-            AddHandler CustomControl.TextboxField.Click, AddressOf cmsField_Click
+            AddHandler CustomControl.TextboxField.Click, AddressOf rowMenus.cmdField_Click
 
             .Controls.Add(CustomControl.TextboxOperation, 3, currentRow)
             AddHandler CustomControl.TextboxOperation.LostFocus, AddressOf UpdateCommand
-            AddHandler CustomControl.TextboxOperation.Click, AddressOf cmsOperation_Click
+            AddHandler CustomControl.TextboxOperation.Click, AddressOf rowMenus.cmdOperation_Click
 
             .Controls.Add(CustomControl.TextboxValue, 4, currentRow)
             AddHandler CustomControl.TextboxValue.LostFocus, AddressOf UpdateCommand
-            AddHandler CustomControl.TextboxValue.Click, AddressOf cmsValue_Click
+            AddHandler CustomControl.TextboxValue.Click, AddressOf rowMenus.cmdValue_Click
 
             .Controls.Add(CustomControl.TextboxGroup, 5, currentRow)
             AddHandler CustomControl.TextboxGroup.LostFocus, AddressOf UpdateCommand
-            AddHandler CustomControl.TextboxGroup.Click, AddressOf cmsGroup_Click
+            AddHandler CustomControl.TextboxGroup.Click, AddressOf rowMenus.cmdGroup_Click
 
             .Controls.Add(CustomControl.PictureboxDel, 6, currentRow)
             AddHandler CustomControl.PictureboxDel.Click, AddressOf ptbDel_Click

@@ -355,7 +355,7 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
     ''' One row of advanced search criteria. The properties are read-only and are filled once,
     ''' through their backing fields, in the constructor.
     ''' </summary>
-    Private Class AdvancedControl
+    Friend Class AdvancedControl
         Public ReadOnly Property TextboxBoolean As TextBox
         Public ReadOnly Property TextboxField As TextBox
         Public ReadOnly Property TextboxOperation As TextBox

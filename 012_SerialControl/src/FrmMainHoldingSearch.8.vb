@@ -6,6 +6,7 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
     Partial Friend NotInheritable Class ab
 
         Public iv As FrmMainHoldingSearch
+        Public iu As AdvancedControl
 
         Public Sub New(ByVal arg0 As ab)
             ' Only iu is copied, so iv must be set separately.
@@ -46,14 +47,14 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
             ' Row controls share a two-character suffix at the end of their names, so "txtValue03"
             ' finds "txtOperation03" and, below, "txtField03". Names that break this pattern break
             ' the lookup.
-            Dim txt As Control = Me.iv.TableLayoutPanel3.Controls("txtOperation" & Right(tb.Name, 2))
+            Dim txt As Control = Me.iv.TableLayoutPanel3.Controls("txtOperation" & Microsoft.VisualBasic.Right(tb.Name, 2))
             Select Case txt.Text
                 ' These operators take no value, so any value is cleared and no menu opens.
                 Case "Is null", "Is not null"
                     tb.Text = ""
                     Exit Sub
             End Select
-            txt = Me.iv.TableLayoutPanel3.Controls("txtField" & Right(tb.Name, 2))
+            txt = Me.iv.TableLayoutPanel3.Controls("txtField" & Microsoft.VisualBasic.Right(tb.Name, 2))
             ' The field box's Tag holds the AdvSearchFrom source that decides which lookup list,
             ' if any, feeds the value menu.
             Select Case CType(txt.Tag, BelsaVik.AdvSearchFrom)

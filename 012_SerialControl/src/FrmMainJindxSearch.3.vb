@@ -8,6 +8,9 @@ Partial Public NotInheritable Class FrmMainJindxSearch
 #Region "Variable"
     'Form Variable
     Private Const formID As Integer = 69
+    ''' <summary>The module part of this form's error codes, and the line break between code and message.</summary>
+    Private Const formNoSearch As String = "05"
+    Private Const BR As String = vbNewLine
     'Control Variable
 #End Region
 

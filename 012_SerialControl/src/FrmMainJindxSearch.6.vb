@@ -86,20 +86,20 @@ Partial Public NotInheritable Class FrmMainJindxSearch
             End With
             ' Each caption subfield that is present appends its text and then the matching enumlev
             ' value. Level 1 is followed by a comma and a space, the other levels by a space only.
-            If strSubf.IndexOf(ControlChars.Us & "a") <> -1 Then TitleCast &= Fc.SplitSubF(strSubf, "a", 2) & " " & row("enumlev1").ToString & ", "
-            If strSubf.IndexOf(ControlChars.Us & "b") <> -1 Then TitleCast &= Fc.SplitSubF(strSubf, "b", 2) & " " & row("enumlev2").ToString & " "
-            If strSubf.IndexOf(ControlChars.Us & "c") <> -1 Then TitleCast &= Fc.SplitSubF(strSubf, "c", 2) & " " & row("enumlev3").ToString & " "
-            If strSubf.IndexOf(ControlChars.Us & "d") <> -1 Then TitleCast &= Fc.SplitSubF(strSubf, "d", 2) & " " & row("enumlev4").ToString & " "
-            If strSubf.IndexOf(ControlChars.Us & "e") <> -1 Then TitleCast &= Fc.SplitSubF(strSubf, "e", 2) & " " & row("enumlev5").ToString & " "
-            If strSubf.IndexOf(ControlChars.Us & "f") <> -1 Then TitleCast &= Fc.SplitSubF(strSubf, "f", 2) & " " & row("enumlev6").ToString & " "
+            If strSubf.IndexOf(Chr(Constants.US) & "a") <> -1 Then TitleCast &= Fc.SplitSubF(strSubf, "a", 2) & " " & row("enumlev1").ToString & ", "
+            If strSubf.IndexOf(Chr(Constants.US) & "b") <> -1 Then TitleCast &= Fc.SplitSubF(strSubf, "b", 2) & " " & row("enumlev2").ToString & " "
+            If strSubf.IndexOf(Chr(Constants.US) & "c") <> -1 Then TitleCast &= Fc.SplitSubF(strSubf, "c", 2) & " " & row("enumlev3").ToString & " "
+            If strSubf.IndexOf(Chr(Constants.US) & "d") <> -1 Then TitleCast &= Fc.SplitSubF(strSubf, "d", 2) & " " & row("enumlev4").ToString & " "
+            If strSubf.IndexOf(Chr(Constants.US) & "e") <> -1 Then TitleCast &= Fc.SplitSubF(strSubf, "e", 2) & " " & row("enumlev5").ToString & " "
+            If strSubf.IndexOf(Chr(Constants.US) & "f") <> -1 Then TitleCast &= Fc.SplitSubF(strSubf, "f", 2) & " " & row("enumlev6").ToString & " "
 
             ' Chronology is appended from the highest level down (l to i, which is chrolev4 to
             ' chrolev1). The parenthesis is closed only by the i branch.
             TitleCast = TitleCast & "("
-            If strSubf.IndexOf(ControlChars.Us & "l") <> -1 Then TitleCast = TitleCast & Fc.ChangeDisplay(row("chrolev4").ToString, Fc.SplitSubF(strSubf, "l", 2), Lang) & " "
-            If strSubf.IndexOf(ControlChars.Us & "k") <> -1 Then TitleCast = TitleCast & Fc.ChangeDisplay(row("chrolev3").ToString, Fc.SplitSubF(strSubf, "k", 2), Lang) & " "
-            If strSubf.IndexOf(ControlChars.Us & "j") <> -1 Then TitleCast = TitleCast & Fc.ChangeDisplay(row("chrolev2").ToString, Fc.SplitSubF(strSubf, "j", 2), Lang) & " "
-            If strSubf.IndexOf(ControlChars.Us & "i") <> -1 Then TitleCast = TitleCast & Fc.ChangeDisplay(row("chrolev1").ToString, Fc.SplitSubF(strSubf, "i", 2), Lang) & ")"
+            If strSubf.IndexOf(Chr(Constants.US) & "l") <> -1 Then TitleCast = TitleCast & Fc.ChangeDisplay(row("chrolev4").ToString, Fc.SplitSubF(strSubf, "l", 2), Lang) & " "
+            If strSubf.IndexOf(Chr(Constants.US) & "k") <> -1 Then TitleCast = TitleCast & Fc.ChangeDisplay(row("chrolev3").ToString, Fc.SplitSubF(strSubf, "k", 2), Lang) & " "
+            If strSubf.IndexOf(Chr(Constants.US) & "j") <> -1 Then TitleCast = TitleCast & Fc.ChangeDisplay(row("chrolev2").ToString, Fc.SplitSubF(strSubf, "j", 2), Lang) & " "
+            If strSubf.IndexOf(Chr(Constants.US) & "i") <> -1 Then TitleCast = TitleCast & Fc.ChangeDisplay(row("chrolev1").ToString, Fc.SplitSubF(strSubf, "i", 2), Lang) & ")"
             TitleCast = Fc.subSymbol(TitleCast)
 
             If row("issuetype").ToString = "53" Then 'Supplement

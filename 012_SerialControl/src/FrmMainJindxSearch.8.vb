@@ -499,4 +499,54 @@ Partial Public NotInheritable Class FrmMainJindxSearch
 
 #End Region
 
+
+#Region "Advanced search row menus"
+    ''' <summary>
+    ''' A condition row's box opens its menu below itself; the menu's Tag keeps the box the
+    ''' ItemClicked handler writes into.
+    ''' </summary>
+    Private Sub ShowRowMenu(ByVal menu As ContextMenuStrip, ByVal sender As Object)
+        Dim tb As TextBox = CType(sender, TextBox)
+        menu.Tag = tb
+        menu.Show(tb.Parent, Point.Add(tb.Location, New Size(0, tb.Height)), ToolStripDropDownDirection.BelowRight)
+    End Sub
+    Private Sub SetTextBoolean(ByVal sender As Object, ByVal e As EventArgs)
+        ShowRowMenu(cmsBoolean, sender)
+    End Sub
+    Private Sub SetTextField(ByVal sender As Object, ByVal e As EventArgs)
+        ShowRowMenu(cmsField, sender)
+    End Sub
+    Private Sub SetTextOperation(ByVal sender As Object, ByVal e As EventArgs)
+        ShowRowMenu(cmsOperation, sender)
+    End Sub
+    Private Sub SetTextGroup(ByVal sender As Object, ByVal e As EventArgs)
+        ShowRowMenu(cmsGroup, sender)
+    End Sub
+    ''' <summary>
+    ''' The value box lists the branches or languages when its row's field is one of them; other
+    ''' fields take a typed value. Null tests take no value.
+    ''' </summary>
+    Private Sub SetTextValue(ByVal sender As Object, ByVal e As EventArgs)
+        Dim tb As TextBox = CType(sender, TextBox)
+        Dim suffix As String = Microsoft.VisualBasic.Right(tb.Name, 2)
+        Select Case TableLayoutPanel3.Controls("txtOperation" & suffix).Text
+            Case "Is null", "Is not null"
+                tb.Text = ""
+                Exit Sub
+        End Select
+        Dim fieldTag As Object = TableLayoutPanel3.Controls("txtField" & suffix).Tag
+        cmsValue.Items.Clear()
+        If fieldTag IsNot Nothing AndAlso CType(fieldTag, AdvSearchFrom) = AdvSearchFrom.BRANCH_ID Then
+            cmsValue.Items.AddRange(listLocation.Where(Function(r) r.LocationID <> "0").Select(Function(r) New ToolStripMenuItem(r.LocationName) With {.Tag = r.LocationID}).ToArray())
+        ElseIf fieldTag IsNot Nothing AndAlso CType(fieldTag, AdvSearchFrom) = AdvSearchFrom.LANGCODE Then
+            cmsValue.Items.AddRange(listLanguage.Where(Function(r) r.LangCode <> "0").Select(Function(r) New ToolStripMenuItem(r.LangName) With {.Tag = r.LangCode}).ToArray())
+        End If
+        If cmsValue.Items.Count > 0 Then
+            ShowRowMenu(cmsValue, sender)
+        Else
+            tb.ReadOnly = False
+        End If
+    End Sub
+#End Region
+
 End Class

@@ -131,38 +131,6 @@ Partial Public NotInheritable Class FrmSearchfromIssue
     Dim selectedBibID As String
     Dim selectedJmarcid As String
 
-#Region " Structure "
-    Structure Locations
-        Dim LocationID As String
-        Dim LocationName As String
-    End Structure
-
-    Structure Languages
-        Dim ResourceID As String
-        Dim ResourceCaption As String
-    End Structure
-
-    Structure SearchResult
-        Dim noFind As String
-        Dim key As String
-        Dim cnt As String
-        Dim highlight As String
-        Dim Bibid As String
-        Dim allID As String
-        Dim defaultStatus As Boolean
-
-        ''' <summary>
-        ''' Structures are copied by value, so this sets the flag on the copy it is called on and
-        ''' returns that copy. Calling it on a list element changes nothing in the list unless the
-        ''' result is stored back, as in resultRecord(0) = resultRecord(0).addCheck().
-        ''' </summary>
-        Function addCheck() As SearchResult
-            Me.defaultStatus = True
-            Return Me
-        End Function
-
-    End Structure
-#End Region
 
     Private Fc As New SRLFunction
 

@@ -150,6 +150,10 @@ Public Class SRLFunction
         Return Trim(str.Replace(Chr(30), ""))
     End Function
 
+    ''' <summary>The length of a subfield's delimiter and code that SplitSubF skips, per kind of row.</summary>
+    Public Enum RowsType
+        Holding = 2
+    End Enum
     Public Enum ActType
         Checkin = 1
         UndoCheckin = 2

@@ -45,7 +45,7 @@ Public Class SearchFacetFmIssue
         '==================================================================== published_date 
         If Not Me._existFacet.ContainsKey(FacetType.Pubyear) Then
             sql = "select pubbeyear from lib_srljfilter a, " &
-                "(" & strFrom & ") b, lib_srljmacindex c " &
+                "(" & strFrom & ") b, lib_srljmarcindex c " &
                 "where a.jmarcid=b.jmarcid " &
                 "and c.checkinid is not null " &
                 "and pubbeyear is not null"

@@ -40,6 +40,7 @@ Public Enum NonMarcAttr
     Subject = 7
     Physical = 8
     Note = 9
+    Sql = 10
 End Enum
 ''' <summary>
 ''' Fields declared with Dim in a Structure are Public.
