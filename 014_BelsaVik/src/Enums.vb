@@ -335,6 +335,18 @@ Public Enum SearchFrom
     TITLES = 407
     TitleSearch = 408
     WithoutItem = 409
+    ' The serial issue search's types (SerialControl's SearchBasicFmIssue)
+    local_number = 410
+    title_browse_alpha = 411
+    ill_keyword_alpha = 412
+    ill_browse_alpha = 413
+    issn_keyword_alpha = 414
+    issn_browse_alpha = 415
+    title_browse_alpha_import = 416
+    ill_import_browse_alpha = 417
+    issn_alpha = 418
+    issn_import_browse_alpha = 419
+    client_control_number_alpha = 420
 End Enum
 Public Enum AdvSearchFrom
     title
@@ -454,6 +466,8 @@ Public Enum SerialMode
     Holding = 17
     HoldingRecon = 18
     Search = 19
+    ' A holding not created yet (SerialControl's check-in screen)
+    New_Create = NEWRECORD
 End Enum
 Public Enum OpenMode
     [New] = 1
