@@ -62,5 +62,137 @@ Namespace My.Resources
                 Return ResourceManager.GetString("CatalogSearchResult", resourceCulture)
             End Get
         End Property
+
+        Friend ReadOnly Property Add161() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("Add161", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Add24() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("Add24", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Add24x24() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("Add24x24", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Copy16() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("Copy16", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Delete16x16() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("Delete16x16", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Delete24x24() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("Delete24x24", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property DeleteCheck24() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("DeleteCheck24", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Edit16x16() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("Edit16x16", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property font() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("font", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property FormAdd24() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("FormAdd24", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property FormSearch24() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("FormSearch24", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property GridAdd16() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("GridAdd16", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property GridDelete16() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("GridDelete16", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property GridEdit16() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("GridEdit16", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Holding16() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("Holding16", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property JournalIndex16() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("JournalIndex16", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property loading() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("loading", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property loading_snake() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("loading_snake", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Next16x16() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("Next16x16", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property NoImageBook() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("NoImageBook", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property NotEntrance16() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("NotEntrance16", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Print24x24() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("Print24x24", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
     End Module
 End Namespace
