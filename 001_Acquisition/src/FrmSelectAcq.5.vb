@@ -531,4 +531,262 @@ Partial Public Class FrmSelectAcq
         End If
     End Sub
 
+#Region "Selection"
+    ''' <summary>
+    ''' Shows the chosen title (ACQBIBID, budget unit ITEMUPID) in the detail panel: its fields, budget
+    ''' unit, suggesting member and repeat note.
+    ''' </summary>
+    Private Sub Load_Detail()
+        Try
+            If ACQBIBID = "" Then Exit Sub
+            Dim rows() As DataRow = SGDT.Select("acqbibid = " & ACQBIBID)
+            If rows.Length = 0 Then Exit Sub
+            Dim row As DataRow = rows(0)
+            For Each r As DataRow In rows
+                If "=" & r("upid").ToString = ITEMUPID OrElse (r("upid").ToString = "" AndAlso ITEMUPID = " is null") Then row = r
+            Next
+            cmbMatType.SelectedValue = row("mattypeid").ToString
+            If pnlDetail.Controls.OfType(Of UserControl).Count = 0 Then ClearControl(GlobalVar.EditMode.View)
+            ShowResource(pnlDetail, row)
+            BudgetID = row("upid").ToString
+            memberid = row("patronid").ToString
+            curQTY = CInt(row("quantity").ToString)
+            txtApprover.Text = row("usersuggest").ToString
+            txtEmail.Text = objClass.GetUserEmailbyMemberid(memberid)
+            txtRepeat.Text = row("repeatnote").ToString
+            ShowBudget(row, txtBName, txtBCode, txtBAmount, txtBBalance, txtBBalanceTemp)
+        Catch ex As Exception
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 16, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
+    End Sub
+
+    Private Sub Search()
+        ModeSearch = True
+        currentKey = objClass.ReTextToInsert(txtSearch.Text)
+        Dim dateFrom As String = "", dateTo As String = ""
+        If ckDate.Checked Then
+            dateFrom = dtpFrom.Value.ToString("yyyyMMdd", New Globalization.CultureInfo("th-TH"))
+            dateTo = dtpTo.Value.ToString("yyyyMMdd", New Globalization.CultureInfo("th-TH"))
+        End If
+        SGDTFlag = 1
+        Query_AcqItem("2", "", cmbSearchType.SelectedIndex, txtSearch.Text, cmblocation.SelectedValue.ToString, cmbSearchBudget.SelectedValue.ToString, cmbCycle.SelectedValue.ToString, cmbPatron.SelectedValue.ToString, dateFrom, dateTo, cmbSearchPriority.SelectedValue.ToString, cmbOfficer.SelectedValue.ToString)
+        Load_ACQITEM(0)
+    End Sub
+
+    ''' <summary>
+    ''' SGIDList from List (the chosen items); False with the message "msg" when nothing is chosen.
+    ''' </summary>
+    Private Function ChosenItems(ByVal msg As String) As Boolean
+        Select_ACQITEMIDList()
+        If List.Count = 0 Then
+            MessageBox.Show(getMessage(msg), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Return False
+        End If
+        SGIDList = String.Join(",", List.ToArray())
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Moves the chosen items to the acquisition method the buttons name: process pcs (4 quotation,
+    ''' 7 cash, 100 gift request) and acquisition type acqtype, after the user confirms.
+    ''' </summary>
+    Private Sub MoveChosen(ByVal msg As String, ByVal confirm As String, ByVal pcs As Integer, ByVal acqtype As Integer)
+        If Not ChosenItems(msg) Then Exit Sub
+        If MessageBox.Show(getMessage(confirm), "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> DialogResult.Yes Then Exit Sub
+        Update_ResourceItem(pcs, acqtype, 0)
+        objPolicy.SendMailProcess(pcs, SGIDList, Policy.mailType.user, 1)
+        Query_AcqItem("2", "", 0, "", objClass.GetLocationUserID(BelsaVik.Member.Users.UserID), "9999", "9999", "9999", "", "", "9999", "9999")
+        Load_ACQITEM(pageNo)
+    End Sub
+
+    Private Sub btnQuotation_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnQuotation.Click
+        MoveChosen("เลือกทรัพยากรที่ต้องการจัดซื้อด้วยวิธีการตกลงราคา", "ยืนยันการจัดซื้อด้วยวิธีการตกลงราคาหรือไม่", 4, 2)
+    End Sub
+
+    Private Sub btnCash_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCash.Click
+        MoveChosen("เลือกทรัพยากรที่ต้องการจัดซื้อด้วยเงินสด", "ยืนยันการจัดซื้อด้วยเงินสดหรือไม่", 7, 3)
+    End Sub
+
+    Private Sub btnCompliment_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCompliment.Click
+        MoveChosen("เลือกทรัพยากรที่ต้องการขออภินันทนาการ", "ยืนยันการขออภินันทนาการหรือไม่", 100, 1)
+    End Sub
+
+    ''' <summary>
+    ''' Sends the chosen items to ordering. Each needs a price and a budget unit; an item whose
+    ''' budget year is open (status 1) waits for its approval document (301), the others wait for a
+    ''' budget check (300).
+    ''' </summary>
+    Private Sub btnCreatePO_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCreatePO.Click
+        If Not ChosenItems("เลือกทรัพยากรที่ต้องการจัดทำใบสั่งซื้อ") Then Exit Sub
+        Select_ACQITEMIDPriceList()
+        If PriceList.Count = 0 Then Exit Sub
+        Select_ACQITEMIDBudgetList()
+        If BudgetList.Count = 0 Then Exit Sub
+        If MessageBox.Show(getMessage("ยืนยันการจัดทำใบสั่งซื้อหรือไม่"), "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> DialogResult.Yes Then Exit Sub
+        Dim chosen As String = SGIDList
+        For Each pcs As String In New String() {"300", "301"}
+            Dim ids As New List(Of String)
+            For Each id As String In chosen.Split(","c)
+                If CheckBudget(GetUPID(id)) = pcs Then ids.Add(id)
+            Next
+            If ids.Count = 0 Then Continue For
+            SGIDList = String.Join(",", ids)
+            Update_ResourceItem(CInt(pcs), 4, 0)
+        Next
+        SGIDList = chosen
+        objPolicy.SendMailProcess(300, SGIDList, Policy.mailType.user, 1)
+        Query_AcqItem("2", "", 0, "", objClass.GetLocationUserID(BelsaVik.Member.Users.UserID), "9999", "9999", "9999", "", "", "9999", "9999")
+        Load_ACQITEM(pageNo)
+    End Sub
+
+    ''' <summary>
+    ''' Marks the chosen items as not acquired, with the cause DlgNotAcq asks for, while they are
+    ''' held (lib_acqhandle) against other officers.
+    ''' </summary>
+    Private Sub btnNoAcq_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnNoAcq.Click
+        If Not ChosenItems("เลือกทรัพยากรที่ไม่ต้องการจัดซื้อ") Then Exit Sub
+        If objClass.IsHandled(SGIDList, "2") Then Exit Sub
+        Dim acqbibList As New ArrayList
+        For Each row As DataRow In New DbExecute().GetRows("select distinct acqbibid from lib_acqitem where acqitemid in (" & SGIDList & ") and processid=2").Rows
+            acqbibList.Add(row("acqbibid").ToString)
+        Next
+        If Not objClass.saveAcqHandle(acqbibList) Then Exit Sub
+        Dim dlg As New DlgNotAcq(SGIDList, DlgNotAcq.sgType.additem)
+        If dlg.ShowDialog = DialogResult.OK Then
+            objClass.deleteAcqHandle(acqbibList)
+            objPolicy.SendMailProcess(0, SGIDList, Policy.mailType.user, 1)
+            Query_AcqItem("2", "", 0, "", objClass.GetLocationUserID(BelsaVik.Member.Users.UserID), "9999", "9999", "9999", "", "", "9999", "9999")
+            Load_ACQITEM(pageNo)
+        Else
+            objClass.deleteAcqHandle(acqbibList)
+        End If
+    End Sub
+
+    Private Sub btnSelectBudget_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSelectBudget.Click
+        Dim dlg As New DlgSelectBudget2(objPolicy.QueryCurBudgetYear, False)
+        If dlg.ShowDialog() = DialogResult.OK Then
+            BudgetID = dlg._UPID
+            txtBName.Text = dlg._NameTH & " " & dlg._Year
+            txtBCode.Text = dlg._Code
+            txtBAmount.Text = CDbl(dlg._Amount).ToString("#,##0.00")
+            txtBBalance.Text = CDbl(dlg._Balance).ToString("#,##0.00")
+            txtBBalanceTemp.Text = CDbl(dlg._BalanceTemp).ToString("#,##0.00")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Picks the suggesting member through Patron's search dialog.
+    ''' </summary>
+    Private Sub btnSelectUser_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSelectUser.Click
+        Dim asm As Reflection.Assembly = Reflection.Assembly.LoadFrom(My.Application.Info.DirectoryPath & "\Patron\Patron.exe")
+        Dim search As ItfPatronSearch = CType(Activator.CreateInstance(asm.GetType(asm.GetName().Name & ".FrmPTSearch")), ItfPatronSearch)
+        search.sSearchType = BelsaVik.GlobalVar.sPatron.COno
+        If search.getForm.ShowDialog() = DialogResult.OK Then
+            memberid = search.sMemberID
+            txtApprover.Text = objClass.GetUserNameByMemberid(memberid)
+            txtEmail.Text = objClass.GetUserEmailbyMemberid(memberid)
+        End If
+    End Sub
+
+    Private Sub btnSearch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSearch.Click
+        Search()
+    End Sub
+
+    Private Sub txtSearch_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtSearch.KeyDown
+        If e.KeyCode = Keys.Enter Then Search()
+    End Sub
+
+    Private Sub tsbSearch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbSearch.Click
+        pnCondition1.Visible = Not pnCondition1.Visible
+    End Sub
+
+    Private Sub lblSplit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lblSplit.Click
+        SplitContainer1.Panel2Collapsed = Not SplitContainer1.Panel2Collapsed
+        lblSplit.ImageIndex = If(SplitContainer1.Panel2Collapsed, 1, 0)
+    End Sub
+
+    Private Sub btnFirst_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnFirst.Click
+        Load_ACQITEM(0)
+    End Sub
+
+    Private Sub btnPrev_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPrev.Click
+        Load_ACQITEM(pageNo - 1)
+    End Sub
+
+    Private Sub btnNext_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnNext.Click
+        Load_ACQITEM(pageNo + 1)
+    End Sub
+
+    Private Sub btnLast_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnLast.Click
+        Load_ACQITEM(pageCount - 1)
+    End Sub
+
+    Private Sub dgvSuggestion_Click(ByVal sender As Object, ByVal e As EventArgs) Handles dgvSuggestion.Click
+        If dgvSuggestion.CurrentRow IsNot Nothing Then dgvSuggestion.CurrentRow.Cells("ColCheck").Value = Not CBool(dgvSuggestion.CurrentRow.Cells("ColCheck").Value)
+    End Sub
+
+    Private Sub ckbAll_MouseCaptureChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ckbAll.MouseCaptureChanged
+        For Each row As DataGridViewRow In dgvSuggestion.Rows
+            row.Cells("ColCheck").Value = ckbAll.Checked
+        Next
+    End Sub
+
+    Private Sub dgvSuggestion_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgvSuggestion.SelectionChanged
+        If dgvSuggestion.CurrentRow Is Nothing Then Exit Sub
+        ACQBIBID = dgvSuggestion.CurrentRow.Cells("ColACQBIBID").Value.ToString
+        ACQITEMID = dgvSuggestion.CurrentRow.Cells("ColACQITEMID").Value.ToString
+        ITEMUPID = dgvSuggestion.CurrentRow.Cells("Colupid").Value.ToString
+        ITEMUPID = If(ITEMUPID = "", " is null", "=" & ITEMUPID)
+        If Not editmode Then Load_Detail()
+    End Sub
+
+    ''' <summary>
+    ''' Repeated titles show in red.
+    ''' </summary>
+    Private Sub dgvSuggestion_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles dgvSuggestion.CellFormatting
+        If e.RowIndex >= 0 AndAlso dgvSuggestion.Rows(e.RowIndex).Cells("ColRepeatNote").Value IsNot Nothing AndAlso dgvSuggestion.Rows(e.RowIndex).Cells("ColRepeatNote").Value.ToString = getMessage("ซ้ำ") Then
+            e.CellStyle.ForeColor = Color.Red
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' In search mode the title column marks the searched text in gold.
+    ''' </summary>
+    Private Sub dgvSuggestion_CellPainting(ByVal sender As Object, ByVal e As DataGridViewCellPaintingEventArgs) Handles dgvSuggestion.CellPainting
+        If Not ModeSearch OrElse e.RowIndex < 0 OrElse e.ColumnIndex <> dgvSuggestion.Columns("ColitemTitle").Index OrElse currentKey = "" Then Exit Sub
+        Dim text As String = e.FormattedValue.ToString
+        Dim idx As Integer = text.ToLower.IndexOf(currentKey.ToLower)
+        If idx < 0 Then Exit Sub
+        e.PaintBackground(e.CellBounds, True)
+        Dim before As Size = TextRenderer.MeasureText(e.Graphics, text.Substring(0, idx), e.CellStyle.Font, e.CellBounds.Size, TextFormatFlags.NoPrefix)
+        Dim match As Size = TextRenderer.MeasureText(e.Graphics, text.Substring(idx, currentKey.Length), e.CellStyle.Font, e.CellBounds.Size, TextFormatFlags.NoPrefix)
+        Using brush As New SolidBrush(Color.Gold)
+            e.Graphics.FillRectangle(brush, e.CellBounds.X + Math.Max(before.Width - 5, 2), e.CellBounds.Y + 2, match.Width - 6, e.CellBounds.Height - 5)
+        End Using
+        e.PaintContent(e.CellBounds)
+        e.Handled = True
+    End Sub
+
+    Private Sub tsbExport_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbExport.Click
+        If dgvSuggestion.RowCount = 0 Then Exit Sub
+        Dim dt As DataTable = objClass.CreateDatatableForExport("book")
+        For Each dr As DataRow In SGDT.Rows
+            dt.Rows.Add(dr("itemTitle").ToString, dr("isbn").ToString, dr("edition").ToString, dr("year").ToString, dr("publisher").ToString,
+                        dr("langcode").ToString, dr("quantity").ToString, dr("netprice").ToString, dr("repeatnote").ToString, dr("usersuggest").ToString)
+        Next
+        Dim dlg As New FrmExportItem(dt)
+        dlg.ShowDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Imports titles to select from a file (FrmImportItem, books), then lists them.
+    ''' </summary>
+    Private Sub tsbImport_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbImport.Click
+        Dim frm As New FrmImportItem(FrmImportItem.ImportType.book)
+        frm.ShowDialog()
+        Query_AcqItem("2", "", 0, "", objClass.GetLocationUserID(BelsaVik.Member.Users.UserID), "9999", "9999", "9999", "", "", "9999", "9999")
+        Load_ACQITEM(0)
+    End Sub
+#End Region
+
 End Class

@@ -551,4 +551,149 @@ Partial Public Class FrmSuggestion
             Return
         End If
     End Sub
+#Region "Detail"
+    ''' <summary>
+    ''' Puts a new detail control for the chosen material type into pnlDetail: UcBook for books (1),
+    ''' UcMap for maps (4), UcComputerFile for electronic resources (3, 5, 6, 7), in the given mode.
+    ''' </summary>
+    Private Sub ClearControl(ByVal mode As GlobalVar.EditMode)
+        If cmbMatType.SelectedValue Is Nothing Then Exit Sub
+        Dim modeName As String = If(mode = GlobalVar.EditMode.Edit, "edit", If(mode = GlobalVar.EditMode.New, "new", "view"))
+        Dim uc As UserControl
+        Select Case CInt(cmbMatType.SelectedValue.ToString)
+            Case 1
+                uc = New UcBook(modeName)
+            Case 4
+                uc = New UcMap(modeName)
+            Case 3, 5, 6, 7
+                uc = New UcComputerFile(modeName)
+            Case Else
+                Exit Sub
+        End Select
+        For Each old As Control In pnlDetail.Controls.OfType(Of UserControl).ToList()
+            pnlDetail.Controls.Remove(old)
+            old.Dispose()
+        Next
+        pnlDetail.Size = uc.Size
+        pnlDetail.Controls.Add(uc)
+        uc.Dock = DockStyle.Fill
+        If TypeOf uc Is UcBook Then objBook = uc Else If TypeOf uc Is UcMap Then objMap = uc Else objComputer = uc
+    End Sub
+
+    ''' <summary>
+    ''' Shows suggestion SGID: its title in the detail control, its suggester, date, e-mail, repeat
+    ''' note and budget unit.
+    ''' </summary>
+    Private Sub Load_Detail()
+        Try
+            If SGID = "" Then Exit Sub
+            Dim dt As DataTable = objResource.QuerySuggestion(1, SGID, 99, "", "9999", "9999", "9999", "9999", "", "", "9999", acqSort.Defaultvalue)
+            If dt Is Nothing OrElse dt.Rows.Count = 0 Then Exit Sub
+            Dim row As DataRow = dt.Rows(0)
+            cmbMatType.SelectedValue = row("MATTYPEID").ToString
+            If pnlDetail.Controls.OfType(Of UserControl).Count = 0 Then ClearControl(GlobalVar.EditMode.View)
+            ShowResource(pnlDetail, row)
+            UserID = row("SUGGESTUSERID").ToString
+            BudgetID = row("upid").ToString
+            txtApprover.Text = objClass.GetUserNameByUserID(UserID)
+            txtEmail.Text = objClass.GetUserEmailbyUserid(UserID)
+            txtSuggestDate.Text = objClass.ConvertLongDate(row("SGDATE").ToString)
+            txtRepeat.Text = row("sgrepeatnote").ToString
+            ShowBudget(row, txtBName, txtBCode, txtBAmount, txtBBalance, txtBBalanceTemp)
+        Catch ex As Exception
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 11, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Asks the publishers for the suggestions in SGIDList as gifts: each one becomes a gift request
+    ''' (lib_acqcmpresource, SGTYPE 1, status 1) addressed to its publisher, for its suggesting
+    ''' member.
+    ''' </summary>
+    Private Function Insert_Compliment() As Boolean
+        Dim db As New DbExecute
+        Dim ids As New List(Of String)
+        For Each id As String In SGIDList.Split(","c)
+            ids.Add(CLng(id).ToString)
+        Next
+        strSQL = "INSERT INTO LIB_ACQCMPRESOURCE(SGTITLE,SGAUTHOR,SGISBN,SGYEAR,SGEDITION,SGPUBLISHER,SGQUANTITY,SGDATE,SGTIME"
+        strSQL &= ",SGREPEATFLAG,SGREPEATNOTE,SGSTATUS,LANGCODE,SUGGESTUSERID,MATTYPEID,LOCATIONID,UNIT,PRIOID,SGREASON,VDID,SGTYPE,RECPQTY)"
+        strSQL &= " SELECT s.SGTITLE,s.SGAUTHOR,s.SGISBN,s.SGYEAR,s.SGEDITION,s.SGPUBLISHER,s.SGQUANTITY,:pDate,:pTime"
+        strSQL &= ",s.SGREPEATFLAG,s.SGREPEATNOTE,1,s.LANGCODE,(select u.memberid from lib_ptuser u where u.userid=s.suggestuserid)"
+        strSQL &= ",s.MATTYPEID,s.LOCATIONID,s.UNIT,s.PRIOID,s.SGREASON,s.SGPUBLISHER,1,0"
+        strSQL &= " FROM LIB_ACQSUGGESTION s WHERE s.SGID in (" & String.Join(",", ids) & ")"
+        If db.Execute(strSQL, New SQLParam(":pDate", BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True)), New SQLParam(":pTime", objClass.GetServerTime)) Then Return True
+        MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 12, 1) & vbCrLf & db.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Return False
+    End Function
+#End Region
+
+#Region "Events"
+    ''' <summary>
+    ''' Accepts the checked suggestions for acquisition: each becomes an acquisition title with its
+    ''' copies waiting to be selected (Insert_AcqItem), and the suggestions move to status 2.
+    ''' </summary>
+    Private Sub BtnACQ_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnACQ.Click
+        Select_SGIDList()
+        If List.Count = 0 Then
+            MessageBox.Show(getMessage("เลือกทรัพยากรที่ต้องการจัดซื้อ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
+        SGIDList = String.Join(",", List.ToArray())
+        If MessageBox.Show(getMessage("ยืนยันการจัดซื้อหรือไม่"), "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> DialogResult.Yes Then Exit Sub
+        Me.Cursor = Cursors.WaitCursor
+        If Insert_AcqItem() Then
+            Update_ResourceItem(2)
+            objPolicy.SendMailProcess(2, SGIDList, Policy.mailType.user, 0)
+        End If
+        Me.Cursor = Cursors.Default
+    End Sub
+
+    ''' <summary>
+    ''' Merges the checked suggestions of one title into one (DlgMerge).
+    ''' </summary>
+    Private Sub btnMerge_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnMerge.Click
+        Select_SGIDList()
+        If List.Count < 2 Then
+            MessageBox.Show(getMessage("เลือกทรัพยากรที่ต้องการรวม"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
+        Dim dlg As New DlgMerge(String.Join(",", List.ToArray()), "1")
+        If dlg.ShowDialog() = DialogResult.OK Then
+            Query_Suggestion(1, "", 0, "", objClass.GetOfficerLocation(BelsaVik.Member.Users.UserID), "9999", "9999", "9999", "", "", "9999")
+            Load_Suggestion(0)
+        End If
+    End Sub
+
+    Private Sub ckDate_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ckDate.CheckedChanged
+        dtpFrom.Enabled = ckDate.Checked
+        dtpTo.Enabled = ckDate.Checked
+    End Sub
+
+    Private Sub cmbMatType_SelectionChangeCommitted(ByVal sender As Object, ByVal e As EventArgs) Handles cmbMatType.SelectionChangeCommitted
+        ClearControl(If(editmode, GlobalVar.EditMode.Edit, GlobalVar.EditMode.New))
+    End Sub
+
+    Private Sub tsbSearch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbSearch.Click
+        pnCondition1.Visible = Not pnCondition1.Visible
+    End Sub
+
+    Private Sub tsbSort_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbSort.Click
+        Dim dlg As New DlgSort(_order)
+        If dlg.ShowDialog = DialogResult.OK Then
+            _order = dlg.Order
+            Query_Suggestion(1, "", 0, "", objClass.GetOfficerLocation(BelsaVik.Member.Users.UserID), "9999", "9999", "9999", "", "", "9999")
+            Load_Suggestion(0)
+        End If
+    End Sub
+
+    Private Sub txtPage_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtPage.KeyDown
+        If e.KeyCode = Keys.Enter AndAlso IsNumeric(txtPage.Text) Then Load_Suggestion(CInt(txtPage.Text) - 1)
+    End Sub
+
+    Private Sub txtPage_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtPage.KeyPress
+        If Not Char.IsControl(e.KeyChar) AndAlso Not Char.IsDigit(e.KeyChar) Then e.Handled = True
+    End Sub
+#End Region
+
 End Class

@@ -75,7 +75,7 @@ Partial Public Class UcResourceNoACQ
 
         End If
     End Sub
-    Private Sub cmbListNum_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbListNum_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbListNum.SelectedIndexChanged
         If dgvSuggestion.RowCount <> 0 Then
             pageNo = 0
             ' These query arguments are the same ones used in tsbRefresh_Click and
