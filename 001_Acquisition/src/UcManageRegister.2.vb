@@ -346,4 +346,174 @@ Partial Public Class UcManageRegister
         End Try
     End Sub
 
+#Region "List"
+    ''' <summary>
+    ''' Shows page "page" (0-based) of SGDT, cmbListNum rows a page.
+    ''' </summary>
+    Private Sub Load_ACQITEM(ByVal page As Integer)
+        pageRow = CInt(cmbListNum.SelectedItem)
+        pageCount = CInt(Math.Ceiling(rowCount / pageRow))
+        pageNo = Math.Max(0, Math.Min(page, pageCount - 1))
+        ShowRows(dgvSuggestion, SGDT, pageRow * pageNo, pageRow * (pageNo + 1) - 1)
+        lblAllpage.Text = "/" & CStr(pageCount)
+        txtPage.Text = CStr(pageNo + 1)
+        btnFirst.Enabled = pageNo > 0
+        btnPrev.Enabled = pageNo > 0
+        btnNext.Enabled = pageNo < pageCount - 1
+        btnLast.Enabled = pageNo < pageCount - 1
+    End Sub
+
+    ''' <summary>
+    ''' The acquisition ids of the checked serials, joined with commas; "" when none is checked.
+    ''' </summary>
+    Private Function CheckedItems() As String
+        List = New ArrayList
+        For Each row As DataGridViewRow In dgvSuggestion.Rows
+            If CBool(row.Cells("ColCheck").Value) Then
+                For Each r As DataRow In objResource.QueryAcqItemIDFromAcqBibID(status, row.Cells("ColACQBIBID").Value.ToString, "", "", "").Rows
+                    List.Add(r("acqitemid").ToString)
+                Next
+            End If
+        Next
+        Return String.Join(",", List.ToArray())
+    End Function
+#End Region
+
+#Region "Events"
+    Private Sub btnSearch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSearch.Click
+        Query_SearchSerial(status)
+        Load_ACQITEM(0)
+    End Sub
+
+    Private Sub txtSearch_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtSearch.KeyDown
+        If e.KeyCode = Keys.Enter Then btnSearch_Click(sender, e)
+    End Sub
+
+    Private Sub tsbSearch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbSearch.Click
+        pnCondition1.Visible = Not pnCondition1.Visible
+    End Sub
+
+    Private Sub tsbRefresh_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbRefresh.Click
+        Query_Serial(status)
+        Load_ACQITEM(0)
+    End Sub
+
+    Private Sub lblSplit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lblSplit.Click
+        SplitContainer1.Panel2Collapsed = Not SplitContainer1.Panel2Collapsed
+    End Sub
+
+    Private Sub grbDgv_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles grbDgv.Enter
+        dgvSuggestion.Focus()
+    End Sub
+
+    Private Sub btnFirst_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnFirst.Click
+        Load_ACQITEM(0)
+    End Sub
+
+    Private Sub btnPrev_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPrev.Click
+        Load_ACQITEM(pageNo - 1)
+    End Sub
+
+    Private Sub btnNext_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnNext.Click
+        Load_ACQITEM(pageNo + 1)
+    End Sub
+
+    Private Sub btnLast_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnLast.Click
+        Load_ACQITEM(pageCount - 1)
+    End Sub
+
+    Private Sub cmbListNum_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbListNum.SelectedIndexChanged
+        If SGDT IsNot Nothing AndAlso SGDT.Rows.Count > 0 Then Load_ACQITEM(0)
+    End Sub
+
+    Private Sub txtPage_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtPage.KeyDown
+        If e.KeyCode = Keys.Enter AndAlso IsNumeric(txtPage.Text) Then Load_ACQITEM(CInt(txtPage.Text) - 1)
+    End Sub
+
+    Private Sub txtPage_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtPage.KeyPress
+        If Not Char.IsControl(e.KeyChar) AndAlso Not Char.IsDigit(e.KeyChar) Then e.Handled = True
+    End Sub
+
+    Private Sub dgvSuggestion_Click(ByVal sender As Object, ByVal e As EventArgs) Handles dgvSuggestion.Click
+        If dgvSuggestion.CurrentRow IsNot Nothing Then dgvSuggestion.CurrentRow.Cells("ColCheck").Value = Not CBool(dgvSuggestion.CurrentRow.Cells("ColCheck").Value)
+    End Sub
+
+    Private Sub dgvSuggestion_CellContentClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvSuggestion.CellContentClick
+        dgvSuggestion.EndEdit()
+    End Sub
+
+    ''' <summary>
+    ''' Shows the chosen serial's fields in the detail panel.
+    ''' </summary>
+    Private Sub dgvSuggestion_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgvSuggestion.SelectionChanged
+        If dgvSuggestion.CurrentRow Is Nothing OrElse SGDT Is Nothing Then Exit Sub
+        ACQBIBID = dgvSuggestion.CurrentRow.Cells("ColACQBIBID").Value.ToString
+        For Each row As DataRow In SGDT.Select("acqbibid = " & ACQBIBID)
+            txtTitle.Text = Cell(row, "title") : txtISSN.Text = Cell(row, "isbn", "issn")
+            txtYear.Text = Cell(row, "year") : txtPrice.Text = Cell(row, "price") : txtNetprice.Text = Cell(row, "netprice")
+            cmbPublisher.SelectedValue = Cell(row, "publisherid") : cmbLanguage.SelectedValue = Cell(row, "langcode")
+            cmbPriority.SelectedValue = Cell(row, "prioid") : cmbFreq.SelectedValue = Cell(row, "freqid")
+            txtApprover.Text = Cell(row, "usersuggest") : txtRepeat.Text = Cell(row, "repeatnote")
+            txtBName.Text = Cell(row, "unitname") : txtBCode.Text = Cell(row, "unitcode")
+            txtBBalance.Text = Cell(row, "balance") : txtBBalanceTemp.Text = Cell(row, "balancetemp")
+            BudgetID = Cell(row, "upid")
+        Next
+    End Sub
+
+    Private Sub tsbEditDetail_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbEditDetail.Click
+        If dgvSuggestion.CurrentRow Is Nothing Then Exit Sub
+        SplitContainer1.Panel2Collapsed = False
+        editmode = True
+    End Sub
+
+    ''' <summary>
+    ''' Suggests a new serial to subscribe to (FrmAddSrlItem).
+    ''' </summary>
+    Private Sub tsbNew_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbNew.Click
+        Dim frm As New FrmAddSrlItem(2, 2, FrmAddSrlItem.EditMode.add, "")
+        If frm.ShowDialog() = DialogResult.OK Then tsbRefresh_Click(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Prints the subscription letters of the checked serials (document "register").
+    ''' </summary>
+    Private Sub tsbPrint_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbPrint.Click, btnPrint.Click
+        Dim ids As String = CheckedItems()
+        If ids = "" Then
+            MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "เลือกรายการที่ต้องการออกใบสมัครสมาชิก"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
+        Dim docname As String = If(LocalSettings.Default.SysCulture.ToString = "en", "register-EN", "register-TH")
+        Dim dt As DataTable = objDoc.GetDocument("register", docname, True, ids, "", CInt(status), "", acqSort.Defaultvalue)
+        Dim frm As New FrmShowDocument(dt, FrmShowDocument.Doc.JRegister)
+        If frm.ShowDialog = DialogResult.OK Then tsbRefresh_Click(sender, e)
+    End Sub
+
+    Private Sub btnNoAcq_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnNoAcq.Click
+        Dim ids As String = CheckedItems()
+        If ids = "" Then
+            MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "เลือกทรัพยากรที่ไม่ต้องการจัดซื้อ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
+        If New DlgNotAcq(ids, DlgNotAcq.sgType.additem).ShowDialog() = DialogResult.OK Then tsbRefresh_Click(sender, e)
+    End Sub
+
+    Private Sub btnRate_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnRate.Click
+        Dim frmRate As New DlgCurrency
+        frmRate.ShowDialog()
+    End Sub
+
+    Private Sub btnRate_MouseHover(ByVal sender As Object, ByVal e As EventArgs) Handles btnRate.MouseHover
+        ToolTip1.SetToolTip(btnRate, MessageLanguage.getMessage(Me.GetType, "อัตราแลกเปลี่ยนเงินตรา"))
+    End Sub
+
+    Private Sub btnCheckRepeat_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCheckRepeat.Click
+        If ACQBIBID = "" Then Exit Sub
+        Dim rows() As DataRow = SGDT.Select("acqbibid = " & ACQBIBID)
+        If rows.Length = 0 Then Exit Sub
+        Dim dlg As New DlgRepeat(CInt(If(Cell(rows(0), "repeatflag") = "", "0", Cell(rows(0), "repeatflag"))), Cell(rows(0), "repeatnote"), ACQBIBID, Cell(rows(0), "bibid"))
+        dlg.ShowDialog()
+    End Sub
+#End Region
+
 End Class

@@ -108,4 +108,64 @@ Partial Public Class UcQuotationResource
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 1, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
+    ''' <summary>
+    ''' The ordering units of the current budget year (lib_acqunitpolicy) for the detail's budget
+    ''' box, shown by name.
+    ''' </summary>
+    Private Sub Load_BudgetCMB()
+        Try
+            Dim dt As DataTable = New DbExecute().GetRows("select uc.upid, u.unitnamethai from lib_acqunitpolicy uc, lib_acqunit u, lib_acqbudget b where uc.unitid = u.unitid and uc.budgetid = b.budgetid and b.status = 1 order by u.unitnamethai")
+            If dt Is Nothing Then Exit Sub
+            cmbBudget.DataSource = dt
+            cmbBudget.DisplayMember = "unitnamethai"
+            cmbBudget.ValueMember = "upid"
+            cmbBudget.SelectedIndex = -1
+        Catch ex As Exception
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 2, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Puts a new detail control for the chosen material type into pnlDetail, in the given mode.
+    ''' </summary>
+    Private Sub ClearControl(ByVal mode As GlobalVar.EditMode)
+        If cmbMatType.SelectedValue Is Nothing OrElse Not IsNumeric(cmbMatType.SelectedValue) Then Exit Sub
+        Dim modeName As String = If(mode = GlobalVar.EditMode.Edit, "edit", If(mode = GlobalVar.EditMode.New, "new", "view"))
+        Dim uc As UserControl
+        Select Case CInt(cmbMatType.SelectedValue)
+            Case 1 : uc = New UcBook(modeName) : objBook = uc
+            Case 4 : uc = New UcMap(modeName) : objMap = uc
+            Case Else : uc = New UcComputerFile(modeName) : objComputer = uc
+        End Select
+        For Each old As Control In pnlDetail.Controls.OfType(Of UserControl).ToList()
+            pnlDetail.Controls.Remove(old)
+            old.Dispose()
+        Next
+        pnlDetail.Size = uc.Size
+        pnlDetail.Controls.Add(uc)
+        uc.Dock = DockStyle.Fill
+    End Sub
+
+    ''' <summary>
+    ''' Shows the chosen title (ACQBIBID in budget unit ItemUPID) in the detail panel.
+    ''' </summary>
+    Private Sub Load_Detail()
+        Try
+            If ACQBIBID = "" OrElse SGDT Is Nothing Then Exit Sub
+            For Each row As DataRow In SGDT.Select("acqbibid = " & ACQBIBID)
+                If ItemUPID <> "" AndAlso row("upid").ToString <> ItemUPID.TrimStart("="c) Then Continue For
+                ShowResource(pnlDetail, row)
+                ShowBudget(row, txtBName, txtBCode, txtBAmount, txtBBalance, txtBBalanceTemp)
+                BudgetID = row("upid").ToString
+                UserID = row("patronid").ToString
+                curQTY = CInt(row("quantity").ToString)
+                txtApprover.Text = row("usersuggest").ToString
+                txtRepeat.Text = row("repeatnote").ToString
+                Exit For
+            Next
+        Catch ex As Exception
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 3, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
+    End Sub
+
 End Class

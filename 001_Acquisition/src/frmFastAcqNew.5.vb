@@ -407,4 +407,56 @@ Partial Public Class frmFastAcqNew
         row = dgvProcurement.CurrentRow.Index
         EditRecord(row)
     End Sub
+    ''' <summary>
+    ''' Opens the record of grid row "index" in the record dialog for editing (DlgCreateRecord,
+    ''' FlagForm 0) and, when it is saved, shows the saved values in that row.
+    ''' </summary>
+    Private Sub EditRecord(ByVal index As Integer)
+        If index < 0 Then Exit Sub
+        Dim row As DataGridViewRow = dgvProcurement.Rows(index)
+        Dim cell = Function(name As String) If(row.Cells(name).Value Is Nothing, "", row.Cells(name).Value.ToString)
+        Dim DlgRec As New DlgCreateRecord(0, cell("ColAcqCode"))
+        DlgRec.dtRecord = dt
+        DlgRec.ACQRECID = cell("ColACQID")
+        DlgRec.cbbSelectType = CInt(Val(cell("RecTypeID")))
+        DlgRec.cbbSelectLanguage = cell("ColLangcode_ID")
+        DlgRec.cbbSelectLocation = CInt(Val(cell("ColLocation_ID")))
+        DlgRec.cbbSelectPRIO = CInt(Val(cell("ColPrio_ID")))
+        DlgRec.ProcessID = CInt(Val(cell("ColProcessID")))
+        DlgRec.Publisherid = cell("ColPublisher_ID")
+        DlgRec.Vendorid = cell("ColVendor_ID")
+        DlgRec.UserID = cell("ColUserID")
+        DlgRec.BudgetID = cell("ColBudget_ID")
+        DlgRec.BudgetNAME = cell("ColBudget")
+        DlgRec.UnitID = cell("ColUnitID_ID")
+        DlgRec.tbxname.Text = cell("ColTitle")
+        DlgRec.tbxauthor.Text = cell("ColAuthor")
+        DlgRec.tbxisn.Text = cell("ColISN")
+        DlgRec.tbxpublisher.Text = cell("ColPublisher")
+        DlgRec.tbxyear.Text = cell("ColYear")
+        DlgRec.tbxedition.Text = cell("ColEdition")
+        DlgRec.tbxunit.Text = cell("ColUnit")
+        DlgRec.tbxreason.Text = cell("ColReason")
+        DlgRec.tbxvendor.Text = cell("ColVendor")
+        DlgRec.tbxprice.Text = cell("ColCoverPrice")
+        DlgRec.tbxnetprice.Text = cell("ColNetPrice")
+        DlgRec.tbxquantity.Text = cell("ColQuantity")
+        DlgRec.tbxbudgetunit.Text = cell("ColUnitName")
+        DlgRec.tbxnote.Text = cell("ColNote")
+        DlgRec.tbxSugPer.Text = cell("ColSuggestionPerson")
+        DlgRec.tbxOnum.Text = cell("ColOnum")
+        DlgRec.tbxOEvi.Text = cell("ColOEvi")
+        DlgRec.tbxInum.Text = cell("ColINum")
+        DlgRec.tbxIEvi.Text = cell("ColIEvi")
+        If DlgRec.ShowDialog() <> DialogResult.OK Then Exit Sub
+        dt = DlgRec.dtRecord
+        For Each key As String In DlgRec.htNew.Keys
+            If Not dgvProcurement.Columns.Contains(key) Then Continue For
+            Select Case key
+                Case "ColExpiredate" : row.Cells(key).Value = acqRecord.ConDate(DlgRec.htNew(key).ToString, "Month", "tha", "")
+                Case Else : row.Cells(key).Value = DlgRec.htNew(key)
+            End Select
+        Next
+    End Sub
+
 End Class
