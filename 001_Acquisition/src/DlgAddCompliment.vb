@@ -1047,7 +1047,7 @@ Public Class DlgAddCompliment
                         objSerial.Dispose()
                     End If
 
-                    objSerial = New UcSerial("new")
+                    objSerial = New UcCMPSerial("new")
 
                     Me.pnlDetail.Size = objSerial.Size
                     Me.pnlDetail.Controls.Add(objSerial)

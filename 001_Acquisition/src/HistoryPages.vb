@@ -38,8 +38,8 @@ Public Class UcQuotationHistory
 End Class
 
 ''' <summary>
-''' The notices sent to users about their titles (lib_acqreportdoc): status notices (doctype 1)
-''' and catalogued-title notices (doctype 2), with their titles, printed again on request.
+''' The notices sent to users about their titles (lib_acqreportdoc): status notices (no doctype)
+''' and catalogued-title notices (doctype 1), with their titles, printed again on request.
 ''' </summary>
 Public Class UcReportDocHistory
     Inherits AcqPage
@@ -70,7 +70,7 @@ Public Class UcReportDocHistory
 
     Private Sub PrintNotice(ByVal sender As Object, ByVal e As EventArgs)
         If Current Is Nothing Then Exit Sub
-        Dim type As String = If(Current("doctype").ToString = "2", "resourcecat", "resourcestatus")
+        Dim type As String = If(Current("doctype").ToString = "1", "resourcecat", "resourcestatus")
         Dim docname As String = type & If(LocalSettings.Default.SysCulture.ToString = "en", "-EN", "-TH")
         Dim dt As DataTable = New AcqDocumentClass().GetDocument(type, docname, True, Current("docid").ToString, "", 0, "", acqSort.Defaultvalue)
         Dim frm As New FrmShowDocument(dt, If(type = "resourcecat", FrmShowDocument.Doc.foruserbib, FrmShowDocument.Doc.foruser))

@@ -444,7 +444,7 @@ Partial Public Class UcWaitExtend
                     ' selected.
                     If Me.ParentForm.Name = "FrmAcqSrlExtend" Then
                         CType(Me.ParentForm, FrmAcqSrlExtend).TabPage2.Controls.Clear()
-                        Dim ucManage As New SerialExtend.UcManageExtend
+                        Dim ucManage As New UcManageExtend
                         ucManage.Dock = DockStyle.Fill
                         CType(Me.ParentForm, FrmAcqSrlExtend).TabPage2.Controls.Add(ucManage)
                         CType(Me.ParentForm, FrmAcqSrlExtend).TabControl1.SelectTab(2)
