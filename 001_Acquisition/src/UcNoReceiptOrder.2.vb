@@ -1,8 +1,11 @@
+Imports BelsaVik
+Imports BelsaVik.Database
 Partial Public Class UcNoReceiptOrder
     Inherits System.Windows.Forms.UserControl
 
     Private Sub Query_AcqItem(ByVal type As String, ByVal key As String, ByVal tabno As Integer)
         Dim db As New BelsaVik.Database.DbExecute
+        If receiveMode Then Query_OrderedItem(type, key) : Exit Sub
         Try
 
             txtINVCode.Enabled = True
@@ -166,5 +169,148 @@ Partial Public Class UcNoReceiptOrder
         Next
     End Sub
 
+
+#Region "Start and lists"
+    ''' <summary>
+    ''' In receive mode (UcReceiptOrder) the copies ordered and not yet received (601) are listed and
+    ''' Save receives them (Insert_Examine); otherwise the copies received but not complete (602,
+    ''' 603) are inspected again.
+    ''' </summary>
+    Protected ReadOnly receiveMode As Boolean
+
+    Public Sub New()
+        Me.New(False)
+    End Sub
+
+    Protected Sub New(ByVal receive As Boolean)
+        InitializeComponent()
+        receiveMode = receive
+        formID = GlobalVar._UcNoReceiptOrder
+        objPolicy = New Policy
+        objClass = New AcqClass
+        objResource = New Resource
+        objItem = New AcqMgnItem
+        List = New ArrayList
+        List2 = New ArrayList
+        List3 = New ArrayList
+        rList = New ArrayList
+        cancelList = New ArrayList
+        recoverList = New ArrayList
+        btnNew.Visible = Not receive
+        btnCancel.Visible = Not receive
+        InitLoad()
+    End Sub
+
+    Private ReadOnly Property PendingStatus As String
+        Get
+            Return If(receiveMode, "601", "602,603")
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Fills the filters (location, vendor, order, cash requisition, cash borrowing), takes the
+    ''' default inspection team and clears the list.
+    ''' </summary>
+    Private Sub InitLoad()
+        BindAll(cmbLocation, Rows(objPolicy.Location()), "LOCATIONID", "LOCATIONNAME", MessageLanguage.getMessage(Me.GetType(), "[ทั้งหมด]"))
+        cmbLocation.SelectedValue = objClass.GetOfficerLocation(Member.Users.UserID)
+        Query_Vendor()
+        Query_Order("")
+        Query_BRCash()
+        Query_CRTCash()
+        DgvReceipt.Rows.Clear()
+        ExaTeam = New DbExecute().GetResult("select excteamid from lib_acqexaminteam where defaultflag=1 and useflag=1")
+        defaultExateam = ExaTeam
+        Query_ExamineTeam()
+    End Sub
+
+    ''' <summary>
+    ''' Binds a filter with "0" (choose) first.
+    ''' </summary>
+    Private Sub BindChoose(ByVal cmb As ComboBox, ByVal dt As DataTable, ByVal valueMember As String, ByVal displayMember As String)
+        If dt Is Nothing Then dt = New DataTable
+        If Not dt.Columns.Contains(valueMember) Then dt.Columns.Add(valueMember)
+        If Not dt.Columns.Contains(displayMember) Then dt.Columns.Add(displayMember)
+        Dim r As DataRow = dt.NewRow
+        r(valueMember) = "0"
+        r(displayMember) = MessageLanguage.getMessage(Me.GetType(), "[เลือก]")
+        dt.Rows.InsertAt(r, 0)
+        cmb.DataSource = dt
+        cmb.DisplayMember = displayMember
+        cmb.ValueMember = valueMember
+        cmb.SelectedValue = "0"
+    End Sub
+
+    ''' <summary>
+    ''' The vendors with copies waiting here.
+    ''' </summary>
+    Private Sub Query_Vendor()
+        BindChoose(cmbVendor, Rows("select distinct v.vdid, nvl(v.vdnameth, v.vdnameeng) as vdname from lib_acqitem i, lib_acqvendor v where i.vdid = v.vdid and i.processid in (" & PendingStatus & ") order by vdname"), "vdid", "vdname")
+    End Sub
+
+    ''' <summary>
+    ''' The purchase orders (of one vendor, or all) with copies waiting here.
+    ''' </summary>
+    Private Sub Query_Order(ByVal vdid As String)
+        Dim sql As String = "select distinct o.orderid, o.ordernumber from lib_acqorder o, lib_acqorderitem oi, lib_acqitem i where o.orderid = oi.orderid and oi.acqitemid = i.acqitemid and i.processid in (" & PendingStatus & ")"
+        If vdid <> "" Then sql &= " and o.vdid = " & CLng(vdid)
+        BindChoose(cmbPO, Rows(sql & " order by o.orderid desc"), "orderid", "ordernumber")
+    End Sub
+
+    ''' <summary>
+    ''' The cash requisitions with copies waiting here.
+    ''' </summary>
+    Private Sub Query_CRTCash()
+        BindChoose(cmbCRT, Rows("select distinct c.crtid, nvl(c.crtno, to_char(c.crtid)) as crtno from lib_acqcashrequistion c, lib_acqcashrequistionitem ci, lib_acqitem i where c.crtid = ci.crtid and ci.acqitemid = i.acqitemid and i.processid in (" & PendingStatus & ") order by c.crtid desc"), "crtid", "crtno")
+    End Sub
+
+    ''' <summary>
+    ''' The cash borrowings with copies waiting here.
+    ''' </summary>
+    Private Sub Query_BRCash()
+        BindChoose(cmbBRC, Rows("select distinct c.brcid, nvl(c.brcno, to_char(c.brcid)) as brcno from lib_acqborrowingcash c, lib_acqborrowingitem bi, lib_acqitem i where c.brcid = bi.brcid and bi.acqitemid = i.acqitemid and i.processid in (" & PendingStatus & ") order by c.brcid desc"), "brcid", "brcno")
+    End Sub
+
+    ''' <summary>
+    ''' Shows the members of inspection team ExaTeam.
+    ''' </summary>
+    Private Sub Query_ExamineTeam()
+        dgvInteam.Rows.Clear()
+        lblTeam.Text = ""
+        If ExaTeam = "" Then Exit Sub
+        Dim dt As DataTable = objPolicy.GetExamineTeam(CInt(ExaTeam))
+        If dt Is Nothing OrElse dt.Rows.Count = 0 Then Exit Sub
+        lblTeam.Text = dt.Rows(0)("EXCTEAMDESC").ToString
+        For i As Integer = 0 To dt.Rows.Count - 1
+            dgvInteam.Rows.Add((i + 1).ToString, dt.Rows(i)("fnamethai").ToString, dt.Rows(i)("positionnamethai").ToString, dt.Rows(i)("memberid").ToString, dt.Rows(i)("positionid").ToString)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Receive mode: the titles ordered (601) by vendor, order, cash requisition or borrowing, with
+    ''' their ordered copies, all to be received.
+    ''' </summary>
+    Private Sub Query_OrderedItem(ByVal type As String, ByVal key As String)
+        DgvReceipt.Rows.Clear()
+        ResourceDT = Nothing
+        If type = "clear" OrElse key = "0" OrElse key = "" Then Exit Sub
+        Dim sql As String = "select bib.acqbibid, count(i.acqitemid) as reqQty, nvl(i.price, 0) as price, nvl(i.netprice, nvl(i.price, 0)) as netprice, bib.title || ' / ' || bib.author as title, bib.isbn" &
+            " from lib_acqitem i, lib_acqbib bib where i.acqbibid = bib.acqbibid and i.processid = 601"
+        Select Case type
+            Case "vd" : sql &= " and i.vdid = " & CLng(key)
+            Case "po" : sql &= " and i.acqitemid in (select acqitemid from lib_acqorderitem where orderid = " & CLng(key) & ")"
+            Case "crt" : sql &= " and i.acqitemid in (select acqitemid from lib_acqcashrequistionitem where crtid = " & CLng(key) & ")"
+            Case "brc" : sql &= " and i.acqitemid in (select acqitemid from lib_acqborrowingitem where brcid = " & CLng(key) & ")"
+        End Select
+        If cmbLocation.SelectedValue IsNot Nothing AndAlso cmbLocation.SelectedValue.ToString <> "9999" Then sql &= " and i.locationid = " & CLng(cmbLocation.SelectedValue)
+        ResourceDT = Rows(sql & " group by bib.acqbibid, nvl(i.price, 0), nvl(i.netprice, nvl(i.price, 0)), bib.title, bib.author, bib.isbn order by title")
+        For i As Integer = 0 To ResourceDT.Rows.Count - 1
+            With ResourceDT.Rows(i)
+                DgvReceipt.Rows.Add(False, (i + 1).ToString, .Item("acqbibid").ToString, .Item("title").ToString, .Item("isbn").ToString, CDbl(.Item("netprice")).ToString("#,##0.00"),
+                                    CDbl(.Item("netprice")).ToString("#,##0.00"), CInt(.Item("reqQty")), 0, CInt(.Item("reqQty")), CInt(.Item("reqQty")))
+            End With
+        Next
+    End Sub
+#End Region
 
 End Class

@@ -139,7 +139,7 @@ Partial Public Class UcNoReceiptOrder
             End If
         Next
         If MessageBox.Show(MessageLanguage.getMessage(Me.GetType(), "ยืนยันการตรวจรับทรัพยากรหรือไม่"), "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-            If Add_Examine() Then
+            If If(receiveMode, Insert_Examine(), Add_Examine()) Then
                 If MessageBox.Show(MessageLanguage.getMessage(Me.GetType(), "ต้องการบันทึกค่าใช้จ่ายเพิ่มเติมในการตรวจรับหรือไม่"), "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     Dim dtAdd As New DataTable
                     Dim dlgAdd As New DlgAddReceipt(txtReceiptNo.Text, total, acqitemidlist, DlgAddReceipt.type.resource)
