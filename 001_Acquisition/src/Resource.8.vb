@@ -12,9 +12,9 @@ Partial Public Class Resource
         Dim dt As New DataTable("Suggestion")
         Dim db As New DbExecute
         Try
-            If BelsaVik.LocalSettings.Default.SysCulture.ToString = "en" Then
-
-            Else
+            ' One query for both languages (the English branch was empty); nvl gives the other
+            ' language's name where one is missing.
+            If True Then
                 strSQL = "SELECT
                             st.*,
                             st.sgtitle
