@@ -412,7 +412,7 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
         Next
 
         Dim advanceString As String = ""
-        For Each val In dic
+        For Each val As KeyValuePair(Of String, String) In dic
             ' Collapsing runs of spaces removes the gap left by an unchecked Not, so And or Or
             ' sits at the very start. Example: group 1 gives "A = 'x'" and group 2 gives " And  B
             ' like '%y%'", and the result is "(A = 'x') And (B like '%y%')".

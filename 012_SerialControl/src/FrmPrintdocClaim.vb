@@ -171,9 +171,9 @@ Public Class FrmPrintdocClaim
                 ' reclaim interval. With an interval of 14, the expected date becomes fourteen
                 ' days after date1.
                 If dr("cnt").ToString = "1" Then
-                    Edate = DateAdd(DateInterval.Day, CInt(dr("claimintervel").ToString), Fc.dFormat(date1))
+                    Edate = DateAdd(DateInterval.Day, CInt(dr("claimintervel").ToString), CDate(Fc.dFormat(date1)))
                 Else
-                    Edate = DateAdd(DateInterval.Day, CInt(dr("reclaimintervel").ToString), Fc.dFormat(date1))
+                    Edate = DateAdd(DateInterval.Day, CInt(dr("reclaimintervel").ToString), CDate(Fc.dFormat(date1)))
 
                 End If
                 Edate = Format(CDate(Edate), "yyyyMMdd")

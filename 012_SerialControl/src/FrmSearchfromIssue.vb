@@ -122,7 +122,7 @@ Partial Public NotInheritable Class FrmSearchfromIssue
     Dim isBasicSearch As Boolean = True
     Dim searchBasic As SearchBasicFmIssue
     Dim searchAdvance As SearchAdvanceFmIssue
-    Dim currentSelectMode As SelectMode = SelectMode.NONE
+    Dim selectMode As SelectMode = SelectMode.NONE
 
     ''' <summary>
     ''' Nothing until a record is picked, not an empty string, so checks on these must allow for

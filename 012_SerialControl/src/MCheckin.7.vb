@@ -22,7 +22,7 @@ Partial Public Class MCheckin
         ' An empty list still splits into one empty element, so an empty selection is tested on
         ' AList(0) rather than on Length.
         If AList(0) = "" Then
-            If SysCulture.ToLower = "en" Then
+            If LocalSettings.Default.SysCulture.ToLower = "en" Then
                 MessageBox.Show("Please select issue.", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Else
                 MessageBox.Show("กรุณาเลือกรายการที่ต้องการ", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -32,7 +32,7 @@ Partial Public Class MCheckin
             ' checkstatus is not 47 blocks the action.
             Dim chkst As Integer = SrlDS.Tables("AllCheck").Compute("count(checkinid)", "checkinid in (" & Fc.subSymbol(StrList) & ") and checkstatus not in (47)")
             If chkst > 0 Then
-                If SysCulture.ToLower = "en" Then
+                If LocalSettings.Default.SysCulture.ToLower = "en" Then
                     MessageBox.Show("Can not view binding cover page.", "", MessageBoxButtons.OK,
                         MessageBoxIcon.Warning)
                 Else
@@ -62,7 +62,7 @@ Partial Public Class MCheckin
                         End If
                         DR.Close()
                     Case Else
-                        If SysCulture.ToLower = "en" Then
+                        If LocalSettings.Default.SysCulture.ToLower = "en" Then
                             MessageBox.Show("Can select 1 issue.", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         Else
                             MessageBox.Show("สามารถเลือกได้ครั้งละ 1 รายการ", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -84,7 +84,7 @@ Partial Public Class MCheckin
         Else
             Dim chkst As Integer = SrlDS.Tables("AllCheck").Compute("count(checkinid)", "checkinid in (" & Fc.subSymbol(StrList) & ") and checkstatus not in (47)")
             If chkst > 0 Then
-                If SysCulture.ToLower = "en" Then
+                If LocalSettings.Default.SysCulture.ToLower = "en" Then
                     MessageBox.Show("Can not edit issue.", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Else
                     MessageBox.Show("ไม่สามารถแก้ไขได้ เนื่องจากวารสารไม่ได้ส่งเย็บเล่ม", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -101,7 +101,7 @@ Partial Public Class MCheckin
                         NewLoad()
                     End If
                 Case Else
-                    If SysCulture.ToLower = "en" Then
+                    If LocalSettings.Default.SysCulture.ToLower = "en" Then
                         MessageBox.Show("Can select 1 issue for edit.", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Else
                         MessageBox.Show("แก้ไขได้ครั้งละ 1 รายการเท่านั้น", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -121,7 +121,7 @@ Partial Public Class MCheckin
         Dim AIsu = Fc.subSymbol(StrIssue).Split(",")
         Dim AStt = Fc.subSymbol(StrStatus).Split(",")
         If AList(0) = "" Then
-            If SysCulture.ToLower = "en" Then
+            If LocalSettings.Default.SysCulture.ToLower = "en" Then
                 MessageBox.Show("Please select issue for cancel to binding. ", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Else
                 MessageBox.Show("กรุณาเลือกรายการที่ต้องการยกเลิกส่งเย็บเล่ม", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -130,7 +130,7 @@ Partial Public Class MCheckin
         Else
             Dim chkst As Integer = SrlDS.Tables("AllCheck").Compute("count(checkinid)", "checkinid in (" & Fc.subSymbol(StrList) & ") and checkstatus not in (47)")
             If chkst > 0 Then
-                If SysCulture.ToLower = "en" Then
+                If LocalSettings.Default.SysCulture.ToLower = "en" Then
                     MessageBox.Show("Can not cancel to binding.", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Else
                     MessageBox.Show("ไม่สามารถยกเลิกได้ เนื่องจากวารสารไม่ได้ส่งเย็บเล่ม", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -221,7 +221,7 @@ Partial Public Class MCheckin
                             CType(Me.ParentForm, FrmMainCheckin).T1.Controls.Add(Ed)
                         End If
                     Case Else
-                        If SysCulture.ToLower = "en" Then
+                        If LocalSettings.Default.SysCulture.ToLower = "en" Then
                             MessageBox.Show("Can select 1 issue for cancel to binding.", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         Else
                             MessageBox.Show("สามารถเลือกรายการที่ต้องการยกเลิกส่งเย็บเล่มได้ครั้งละ 1 รายการ", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
