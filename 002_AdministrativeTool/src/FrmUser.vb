@@ -159,7 +159,7 @@ Public NotInheritable Class FrmUser
             For Each dr As DataRow In dt.Rows
                 ' Five values fill the first five columns in order; the last filler column stays
                 ' empty.
-                dgvHistory.Rows.Add(dr("username").ToString, dr("ipaddress").ToString, dr("computername").ToString, to_ShortDate(dr("logindate").ToString) + " " + to_LongTime(dr("logintime").ToString), dr("locationinitial").ToString + " - " + dr("locationnamethai").ToString)
+                dgvHistory.Rows.Add(dr("username").ToString, dr("ipaddress").ToString, dr("computername").ToString, Dates.DateTime.to_ShortDate(dr("logindate").ToString) + " " + Dates.DateTime.to_LongTime(dr("logintime").ToString), dr("locationinitial").ToString + " - " + dr("locationnamethai").ToString)
             Next
 
         Catch ex As Exception
@@ -199,7 +199,7 @@ Public NotInheritable Class FrmUser
             Dim dt As DataTable = e.Result
             dgvOnline.Rows.Clear()
             For Each dr As DataRow In dt.Rows
-                dgvOnline.Rows.Add(dr("username").ToString, dr("ipaddress").ToString, dr("computername").ToString, to_ShortDate(dr("logindate").ToString) + " " + to_LongTime(dr("logintime").ToString), dr("locationinitial").ToString + " - " + dr("locationnamethai").ToString)
+                dgvOnline.Rows.Add(dr("username").ToString, dr("ipaddress").ToString, dr("computername").ToString, Dates.DateTime.to_ShortDate(dr("logindate").ToString) + " " + Dates.DateTime.to_LongTime(dr("logintime").ToString), dr("locationinitial").ToString + " - " + dr("locationnamethai").ToString)
             Next
         End If
     End Sub

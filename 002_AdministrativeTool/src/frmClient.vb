@@ -107,7 +107,7 @@ Public Class FrmClient
                                                dr("computername").ToString, _
                                                dr("ipaddress").ToString, _
                                                dr("locationinitial").ToString & " - " & dr("locationnamethai").ToString, _
-                                               to_ShortDate(dr("logindate").ToString) & " " & to_LongTime(dr("logintime").ToString), _
+                                               Dates.DateTime.to_ShortDate(dr("logindate").ToString) & " " & Dates.DateTime.to_LongTime(dr("logintime").ToString), _
                                                dr("USERNAME").ToString, _
                                                My.Resources.GridDelete16, "", dr("locationid").ToString, dr("clientid").ToString})
                 ' The Tag keeps the raw login date and time so that sorting uses the stored values
@@ -119,7 +119,7 @@ Public Class FrmClient
         Finally
             Cursor = Cursors.Default
         End Try
-        Dim maxclient As String = getParam("maxclient")
+        Dim maxclient As String = Parameters.getParam("maxclient")
         Dim maxclientmsg As String
         ' A numeric setting shows as, for example, "Maximum: 50 Client". Any other value is shown
         ' as it stands.

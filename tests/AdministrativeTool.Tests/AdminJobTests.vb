@@ -65,7 +65,7 @@ Public Class AdminJobTests
         Session.Answering("Yes", Sub() Session.Raise(form, "dgvClient_CellContentClick", grid, New DataGridViewCellEventArgs(grid.Columns("ColDel").Index, row.Index)))
         Assert.Equal("0", Scalar("select status from lib_client where clientid=:id", New SQLParam(":id", id)))
         Assert.Equal(active - 1, grid.Rows.Count)
-        Assert.Contains("Maximum: 10 Client", form.Controls.Find("ToolStrip1", True).Concat(form.Controls.OfType(Of Control)).OfType(Of ToolStrip).SelectMany(Function(t) t.Items.Cast(Of ToolStripItem)).Select(Function(i) i.Text))
+        Assert.Equal("Maximum: 10 Client", Session.Find(Of ToolStrip)(form, "ToolStrip3").Items("tslcMaxclient").Text)
         form.Close()
     End Sub
 
@@ -90,13 +90,15 @@ Public Class AdminJobTests
 
     <Fact>
     Public Sub ExportWritesTheChosenBibAsIso2709()
-        Dim n As Integer = CInt(Scalar("select count(*) from lib_bibinfo")) + 900
+        Dim n As Integer = CInt(Scalar("select nvl(max(to_number(substr(bibid,2))),0) from lib_bibinfo where bibid like 'b%'")) + 1
         Dim bib As String = "b" & n.ToString("00000000")
         db.Execute("insert into lib_bibinfo(bibid, bibstatusid, mattypeid) values(:b, 1, 1)", New SQLParam(":b", bib))
         db.Execute("insert into lib_bibleader(bibid, leader) values(:b, '00000nam a2200000 a 4500')", New SQLParam(":b", bib))
         db.Execute("insert into lib_bibdirdf(bibid, tagid, indicator1, indicator2, subfield, linenumber) values(:b, '245', '1', '0', :s, '1')",
                    New SQLParam(":b", bib), New SQLParam(":s", ChrW(31) & "aExported title"))
-        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), bib & ".mrc")
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim file As String = IO.Path.Combine(folder, bib & ".mrc")
         Dim form = Session.OpenFromMenu(menu, "nodeExportMarc")
         Session.Find(Of RadioButton)(form, "rdbSpecific").Checked = True
         Session.Find(Of TextBox)(form, "txtSBib").Text = CStr(n)
@@ -104,7 +106,7 @@ Public Class AdminJobTests
                                     Session.Raise(form, "btnExport_Click", Nothing, EventArgs.Empty)
                                     Session.WaitFor(Function() Session.Find(Of Button)(form, "btnExport").Enabled)
                                 End Sub, file)
-        Dim written As String = IO.Directory.GetFiles(IO.Path.GetTempPath(), bib & "*.mrc").Select(Function(f) IO.File.ReadAllText(f)).Single
+        Dim written As String = IO.Directory.GetFiles(folder).Select(Function(f) IO.File.ReadAllText(f)).Single.TrimEnd(ControlChars.Cr, ControlChars.Lf)
         Assert.Contains("Exported title", written)
         Assert.Equal(ChrW(29), written.Last)
         Assert.Equal(Text.Encoding.UTF8.GetByteCount(written), CInt(written.Substring(0, 5)))
