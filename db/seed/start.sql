@@ -97,3 +97,14 @@ insert into lib_progpart (partname, partvalue) values ('maexpiredate', '25670930
 -- The sequences of the tables above start past the ids taken here.
 select lib_ptofficer_seq.nextval from dual;
 select lib_prefix_seq.nextval from dual;
+-- The module each role belongs to (lib_systemcontrol.sysid), as PolicyManagement's officer
+-- groups list them; a role without a name shows its initial.
+update lib_ptofficerrole set priority = roleid, sysid = case
+    when roleinitial like 'ACQ%' then 3
+    when roleinitial like 'SRL%' then 4
+    when roleinitial like 'AUTH%' then 5
+    when roleinitial in ('ADDPATRONPRIVFLAG', 'DELPATRONPRIVFLAG', 'IMPPATRONPRIVFLAG', 'MODIFYPATRONPRIVFLAG', 'PATRONPRIVFLAG', 'CONTEXPIREPRIVFLAG', 'LOCKPIREPRIVFLAG') then 6
+    when roleinitial in ('CREATEBIBPRIVFLAG', 'EDITBIBPRIVFLAG', 'EDITITEMPRIVFLAG', 'OPERATECATPRIVFLAG', 'CONNECTZPRIVFLAG', 'PRINTLABELPRIVFLAG', 'WORKSHEETPRIVFLAG', 'ADDHOLPRIVFLAG', 'HOLPRIVFLAG', 'MODIFYHOLDPRIVFLAG') then 2
+    when roleinitial like 'CRL%' then 25
+    when roleinitial in ('OFFICERPRIVFLAG', 'POLICYPRIVFLAG', 'INVADMIN') then 7
+    else 1 end;
