@@ -97,7 +97,7 @@ Public Class FrmOfficerGroup
         trvRole.Nodes.Clear()
         Dim add As Action(Of TreeNodeCollection, DataRow) = Nothing
         add = Sub(nodes, role)
-                  Dim n As New TreeNode(role("rolename").ToString & " (" & role("roleinitial").ToString & ")") With {.Tag = role("roleid").ToString, .Checked = held.Contains(role("roleid").ToString)}
+                  Dim n As New TreeNode(If(role("rolename").ToString = "", role("roleinitial").ToString, role("rolename").ToString & " (" & role("roleinitial").ToString & ")")) With {.Tag = role("roleid").ToString, .Checked = held.Contains(role("roleid").ToString)}
                   nodes.Add(n)
                   For Each child In roles.Select("parentid = " & CLng(Val(role("roleid").ToString)), "roleid")
                       add(n.Nodes, child)
@@ -184,7 +184,7 @@ Public Class FrmOfficerGroup
         cmd.BindByName = True
         Try
             If mode = OpenMode.New_Record Then
-                cmd.CommandText = "select lib_ptofficergroup_seq.nextval from dual"
+                cmd.CommandText = "select nvl(max(offgrpid), 0) + 1 from lib_ptofficergroup"
                 groupID = cmd.ExecuteScalar.ToString
                 cmd.CommandText = "insert into lib_ptofficergroup(offgrpid, offgrpname, offgrpdescript, offgrpstatus) values(:offgrpid, :offgrpname, :offgrpdescript, :offgrpstatus)"
             Else
