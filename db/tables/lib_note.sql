@@ -1,5 +1,5 @@
 CREATE TABLE lib_note (
-    available NUMBER,
+    available NUMBER DEFAULT 1,
     expiredate VARCHAR2(30),
     lastupdate VARCHAR2(30),
     message CLOB,
