@@ -101,6 +101,29 @@ Public Class _inheritForm
         MyBase.OnLoad(e)
     End Sub
 
+    Private Shared ReadOnly onMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
+
+    ''' <summary>
+    ''' Mono's ShowDialog (every MessageBox) disables its owner through its Enabled property, and
+    ''' Mono's OnEnabledChanged ends in Refresh, where the forms load their data; on Windows it only
+    ''' repaints. Under Mono the form takes the same steps without the Refresh: repaint, the
+    ''' EnabledChanged event, its controls told.
+    ''' </summary>
+    Protected Overrides Sub OnEnabledChanged(e As EventArgs)
+        If Not onMono Then
+            MyBase.OnEnabledChanged(e)
+            Return
+        End If
+        Invalidate(True)
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.Instance
+        Dim handler = TryCast(Events(GetType(Control).GetField("EnabledChangedEvent", flags).GetValue(Nothing)), EventHandler)
+        If handler IsNot Nothing Then handler(Me, e)
+        Dim notify = GetType(Control).GetMethod("OnParentEnabledChanged", flags)
+        For Each c As Control In Controls
+            notify.Invoke(c, New Object() {e})
+        Next
+    End Sub
+
     Protected Overrides Sub OnTextChanged(e As EventArgs)
         lblTitle.Text = Text
         MyBase.OnTextChanged(e)
