@@ -194,7 +194,7 @@ Public Class FrmCirBookdrop
         Dim dgv As DataGridView = CType(sender, DataGridView)
         ' Cells(1) is the row number column. It is rewritten on every paint, so numbers follow the
         ' current row position.
-        dgv.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
+        If Not Equals(dgv.Rows(e.RowIndex).Cells(1).Value, e.RowIndex + 1) Then dgv.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
     End Sub
 
     Private Sub ClearMember()

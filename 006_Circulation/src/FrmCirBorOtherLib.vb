@@ -407,7 +407,7 @@ Partial Public Class FrmCirBorOtherLib
         Dim datagrid As DataGridView = DirectCast(sender, DataGridView)
         ' Numbers are rewritten on every paint, so they stay 1-based and in grid order after rows
         ' are removed or sorted.
-        datagrid.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
+        If Not Equals(datagrid.Rows(e.RowIndex).Cells(1).Value, e.RowIndex + 1) Then datagrid.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
     End Sub
 
     Private Sub tsbDelAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbDelAll.Click

@@ -532,7 +532,7 @@ Partial Public Class FrmCirCheckout
 
     Private Sub datagridview_RowPrePaint(ByVal sender As Object, ByVal e As DataGridViewRowPrePaintEventArgs) Handles dgvBorrow.RowPrePaint, dgvSoftBlock.RowPrePaint, dgvHardBlock.RowPrePaint,
         dgvPatronpay.RowPrePaint, dgvBibHold.RowPrePaint, dgvItemHold.RowPrePaint, dgvLost.RowPrePaint, dgvDailyBorrow.RowPrePaint, dgvDailyReturn.RowPrePaint
-        DirectCast(sender, DataGridView).Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
+        If Not Equals(DirectCast(sender, DataGridView).Rows(e.RowIndex).Cells(1).Value, e.RowIndex + 1) Then DirectCast(sender, DataGridView).Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
     End Sub
 #End Region
 

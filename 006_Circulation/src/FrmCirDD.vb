@@ -75,7 +75,7 @@ Public Class FrmCirDD
         ' Cell 1 is the running number column. It is rewritten from the row index on every paint,
         ' so adding or removing rows needs no renumbering. In the history grid it restarts at 1 on
         ' each page.
-        grid.Rows(e.RowIndex).Cells(1).Value = (e.RowIndex + 1)
+        If Not Equals(grid.Rows(e.RowIndex).Cells(1).Value, (e.RowIndex + 1)) Then grid.Rows(e.RowIndex).Cells(1).Value = (e.RowIndex + 1)
     End Sub
 
     Private Sub btnPatronOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPatronOk.Click

@@ -310,7 +310,7 @@ Public Class FrmCirEditHold
     ''' </summary>
     Private Sub datagridview_RowPrePaint(sender As Object, e As DataGridViewRowPrePaintEventArgs) Handles dgvHold.RowPrePaint
         Dim dgv As DataGridView = DirectCast(sender, DataGridView)
-        dgv.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
+        If Not Equals(dgv.Rows(e.RowIndex).Cells(1).Value, e.RowIndex + 1) Then dgv.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
     End Sub
     Public Function getCurrentDuedate() As String
         strSQL = "select duedate from lib_circulation "

@@ -172,6 +172,6 @@ Public Class FrmCirEditHoldLocationPriority
         Dim senderGrid As DataGridView = DirectCast(sender, DataGridView)
         ' Cells(1) shows the row's display position and is rewritten on every paint, not taken
         ' from the data.
-        senderGrid.Rows(e.RowIndex).Cells(1).Value = (e.RowIndex + 1)
+        If Not Equals(senderGrid.Rows(e.RowIndex).Cells(1).Value, (e.RowIndex + 1)) Then senderGrid.Rows(e.RowIndex).Cells(1).Value = (e.RowIndex + 1)
     End Sub
 End Class

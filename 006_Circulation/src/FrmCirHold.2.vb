@@ -260,7 +260,7 @@ Partial Public Class FrmCirHold
         ' Runs on every repaint, so the second column always shows the row's 1-based position (row
         ' 0 shows 1). Rows are added with "" in that cell and filled in here. Moving the order
         ' column breaks the numbering.
-        DGV.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
+        If Not Equals(DGV.Rows(e.RowIndex).Cells(1).Value, e.RowIndex + 1) Then DGV.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
     End Sub
 
     Private Sub ChkCancelAfterdate_CheckStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkCancelAfterdate.CheckStateChanged

@@ -259,7 +259,7 @@ Public Class FrmCirInhouse
     ''' </summary>
     Private Sub datagridview_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles dgvReturn.RowPrePaint, dgvBorrow.RowPrePaint, dgvStatBorrow.RowPrePaint
         Dim grd As DataGridView = CType(sender, DataGridView)
-        grd.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
+        If Not Equals(grd.Rows(e.RowIndex).Cells(1).Value, e.RowIndex + 1) Then grd.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
     End Sub
 
     Private Sub dgvBorrow_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvBorrow.CellDoubleClick

@@ -244,8 +244,7 @@ Public Class FrmCirItemCopy
     Private Sub datagridview_RowPrePaint(sender As Object, e As DataGridViewRowPrePaintEventArgs) Handles dgvitemCopy.RowPrePaint
         Dim dgv As DataGridView = DirectCast(sender, DataGridView)
         ' Write the row number in the number column
-        dgv.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
-
+        If Not Equals(dgv.Rows(e.RowIndex).Cells(1).Value, e.RowIndex + 1) Then dgv.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
     End Sub
 
 End Class

@@ -247,7 +247,7 @@ afterProcess:
         Dim ds As DataGridView = CType(sender, DataGridView)
         ' Writes the 1-based row number into the second column (colItemHoldOrder) on every paint.
         ' Moving that column in the designer would make this overwrite another column.
-        ds.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
+        If Not Equals(ds.Rows(e.RowIndex).Cells(1).Value, e.RowIndex + 1) Then ds.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
     End Sub
 
     Private Sub dgvItemHold_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvItemHold.CellDoubleClick

@@ -273,7 +273,7 @@ Partial Public Class FrmCirLostItem
         Dim dgv As DataGridView = CType(sender, DataGridView)
         ' Column 1 is a running row number. It is rewritten on each paint so it stays in sequence
         ' after rows are added or removed. The third row shows 3.
-        dgv.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
+        If Not Equals(dgv.Rows(e.RowIndex).Cells(1).Value, e.RowIndex + 1) Then dgv.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
     End Sub
 
     Private Sub btnPrintReturn_Click(sender As Object, e As System.EventArgs) Handles btnPrintReturn.Click

@@ -175,7 +175,7 @@ Public Class FrmCirOffLine
 
     Private Sub dgvBorrow_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles dgvBorrow.RowPrePaint
         ' Numbers are set at paint time, so they stay consecutive after deletes.
-        dgvBorrow.Rows.Item(e.RowIndex).Cells("ColNo").Value = e.RowIndex + 1
+        If Not Equals(dgvBorrow.Rows.Item(e.RowIndex).Cells("ColNo").Value, e.RowIndex + 1) Then dgvBorrow.Rows.Item(e.RowIndex).Cells("ColNo").Value = e.RowIndex + 1
     End Sub
 
     Private Sub txtPatronID_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPatronID.KeyDown

@@ -730,7 +730,7 @@ Public Class FrmCirOffLineImport
 
         ' Writes a 1-based row number into column index 1 of either grid on each paint, so the
         ' number always follows the displayed order.
-        datagridview.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
+        If Not Equals(datagridview.Rows(e.RowIndex).Cells(1).Value, e.RowIndex + 1) Then datagridview.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
     End Sub
 
 

@@ -152,8 +152,7 @@ Partial Public Class FrmCirPatronPay
         Dim datagrid As DataGridView = CType(sender, DataGridView)
         ' Column 1 is renumbered on every paint, so the numbering follows the current row order
         ' after sorting or reloads.
-        datagrid.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
-
+        If Not Equals(datagrid.Rows(e.RowIndex).Cells(1).Value, e.RowIndex + 1) Then datagrid.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
     End Sub
 
     Private Sub dgvFine_CellContentClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvFine.CellContentClick

@@ -80,7 +80,7 @@ Public Class FrmCirRequestedWaitingtransit : Inherits BelsaVik._inheritForm : Im
         Dim grid As DataGridView = CType(sender, DataGridView)
         ' Column 1 is renumbered on every paint from the row index. Rows are therefore added with
         ' "" there, and hidden rows still use up a number.
-        grid.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
+        If Not Equals(grid.Rows(e.RowIndex).Cells(1).Value, e.RowIndex + 1) Then grid.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
     End Sub
     Private Sub chkAllTransit_CheckedChanged(sender As Object, e As EventArgs) Handles chkAllTransit.CheckedChanged
         For Each drrow As DataGridViewRow In dgvIntransit.Rows

@@ -205,7 +205,7 @@ Partial Public Class FrmCirReturn
         Dim dgv As DataGridView = DirectCast(sender, DataGridView)
         ' This rewrites column 1 with a 1-based row number on every repaint, so numbering follows
         ' display order after sorting. Every grid listed must keep its sequence column at index 1.
-        dgv.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
+        If Not Equals(dgv.Rows(e.RowIndex).Cells(1).Value, e.RowIndex + 1) Then dgv.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
     End Sub
 
     Private Sub TabControl2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl2.SelectedIndexChanged

@@ -136,7 +136,6 @@ Public Class FrmCirSearchRequest
         Dim dgv As DataGridView = DirectCast(sender, DataGridView)
         ' Numbers are written at paint time into the second column, left blank by Rows.Add, so
         ' they follow the displayed order and restart from 1 after a sort.
-        dgv.Rows(e.RowIndex).Cells(1).Value = (e.RowIndex + 1)
-
+        If Not Equals(dgv.Rows(e.RowIndex).Cells(1).Value, (e.RowIndex + 1)) Then dgv.Rows(e.RowIndex).Cells(1).Value = (e.RowIndex + 1)
     End Sub
 End Class

@@ -49,7 +49,7 @@ Public Class FrmCirWaitingReceive
     ''' </summary>
     Private Sub datagridview_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles dgvWaitingReceive.RowPrePaint, dgvReceived.RowPrePaint
         Dim datagridview As DataGridView = CType(sender, DataGridView)
-        datagridview.Rows.Item(e.RowIndex).Cells(1).Value = e.RowIndex + 1
+        If Not Equals(datagridview.Rows.Item(e.RowIndex).Cells(1).Value, e.RowIndex + 1) Then datagridview.Rows.Item(e.RowIndex).Cells(1).Value = e.RowIndex + 1
     End Sub
     Private Sub dgvReceived_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvReceived.CellDoubleClick
         ' Header cells give index -1 and are ignored.

@@ -94,7 +94,7 @@ Public NotInheritable Class FrmDash
     End Sub
 
     Private Sub dgvDash_RowPrePaint(ByVal sender As Object, ByVal e As DataGridViewRowPrePaintEventArgs) Handles dgvDash.RowPrePaint
-        dgvDash.Rows(e.RowIndex).Cells("ColNo").Value = e.RowIndex + 1
+        If Not Equals(dgvDash.Rows(e.RowIndex).Cells("ColNo").Value, e.RowIndex + 1) Then dgvDash.Rows(e.RowIndex).Cells("ColNo").Value = e.RowIndex + 1
     End Sub
 
     Private Sub tsbRefresh_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbRefresh.Click
