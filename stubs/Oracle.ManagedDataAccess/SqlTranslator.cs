@@ -1,7 +1,7 @@
 // Part of the ODP.NET stand-in: turns the Oracle SQL the program sends into SQL that MariaDB in
 // sql_mode=ORACLE runs. Bind placeholders (:name or :1) become MySqlConnector parameters @pN; the
 // forms MariaDB can't parse or reads otherwise are rewritten here (RETURNING ... INTO, MERGE INTO
-// ... USING dual, INSERT ALL, UPDATE of an inline view, FULL OUTER JOIN, CONNECT BY LEVEL, recursive
+// ... USING dual, INSERT ALL, LOCK TABLE, UPDATE of an inline view, FULL OUTER JOIN, CONNECT BY LEVEL, recursive
 // WITH, LISTAGG ... WITHIN GROUP, date + n, EXTRACT from t1 - t2, DELETE without FROM, names MariaDB
 // reserves), and Oracle functions go to MariaDB's or to the stored functions of
 // stubs/mariadb/oracle_functions.sql.
@@ -37,6 +37,9 @@ namespace Oracle.ManagedDataAccess.Client
             // Column names MariaDB reserves and Oracle does not.
             s = Regex.Replace(s, @"(?<![""\w])(body|change|key|require|return|show|ssl|use)(?![""\w])", "\"$1\"", I);
             s = Regex.Replace(s, @"^(\s*delete)\s+(?!from\b)", "$1 from ", I);
+            // LOCK TABLE t IN ... MODE: the transaction locks every row of t and the gaps between
+            // them until it ends, so a second locker waits as under Oracle.
+            s = Regex.Replace(s, @"^\s*lock\s+table\s+(\w+)\s+in\s+[\w\s]+?\s+mode\s*(nowait)?\s*$", "select count(*) from $1 for update", I);
             s = Merge(s);
             s = InsertAll(s);
             s = UpdateView(s);
