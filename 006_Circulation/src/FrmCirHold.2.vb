@@ -99,14 +99,14 @@ Partial Public Class FrmCirHold
                 cbolocation.DisplayMember = "locationnamethai"
                 ' The value "99" is preselected in both combos. PreparePatron or the item lookup
                 ' may replace it later.
-                cbolocation.SelectedValue = "99"
+                cbolocation.SelectedValue = CDec("99")
 
                 ' Both combos bind to the same DataTable in the form's BindingContext. They share
                 ' one position, so choosing a location in one moves the other too.
                 cbolocationbib.DataSource = dtlocation
                 cbolocationbib.ValueMember = "locationid"
                 cbolocationbib.DisplayMember = "locationnamethai"
-                cbolocationbib.SelectedValue = "99"
+                cbolocationbib.SelectedValue = CDec("99")
 
             End If
         Catch ex As Exception
@@ -246,8 +246,8 @@ Partial Public Class FrmCirHold
         End If
         'ฝ่ายเทคนิค : ไม่ให้ location change
         If Not CBool(CirMod.IsContainPart("holddefaultitemLoc")) Then
-            cbolocation.SelectedValue = objPatron.LocationID
-            cbolocationbib.SelectedValue = objPatron.LocationID
+            cbolocation.SelectedValue = CDec(objPatron.LocationID)
+            cbolocationbib.SelectedValue = CDec(objPatron.LocationID)
         End If
         Return True
     End Function
@@ -317,7 +317,7 @@ Partial Public Class FrmCirHold
 
                 'ฝ่ายเทคนิค : เพิ่ม location อัตโนมัติ
                 If CirMod.IsContainPart("holddefaultitemLoc") Then
-                    cbolocation.SelectedValue = itemObj.locationID
+                    cbolocation.SelectedValue = CDec(itemObj.locationID)
                 End If
 
                 ' The hold policy is keyed by patron type, patron location, item class and item

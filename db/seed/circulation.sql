@@ -18,7 +18,6 @@ insert ignore into lib_parameter (`key`, value) values ('CirRDroundcount', '1');
 insert ignore into lib_parameter (`key`, value) values ('ddtimeelapsed', '1');
 insert ignore into lib_parameter (`key`, value) values ('InsurePercent', '0');
 insert ignore into lib_parameter (`key`, value) values ('InsureType', '0');
-insert ignore into lib_parameter (`key`, value) values ('ORGCODE', 'ELVERIX');
 
 insert into lib_location (locationid, locationinitial, locationnamethai, locationnameeng, locationstatus, locationtel, lostday)
   select 2, 'BR', 'ห้องสมุดสาขา', 'Branch Library', 1, '02-000-0002', '14' from dual where not exists (select 1 from lib_location where locationid = 2);
@@ -31,18 +30,20 @@ insert into lib_locationpolicy (dayofweek, locationid, holflag, timeopen, timecl
 
 insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 1, 'Available', 'ปกติ', 1 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 1);
 insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 2, 'Checked out', 'ยืมออก', 0 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 2);
+-- Status 2 is the loan: the checkout writes it and the check-in and renewal read it.
+update lib_itemstatus set itemstatusname = 'ยืมออก', itemstatusdesc = 'Checked out', cirflag = 0 where itemstatusid = 2;
 insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 3, 'Lost', 'หาย', 0 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 3);
-insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 5, 'On hold shelf', 'รอผู้จองมารับ', 0 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 5);
+insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 5, 'On hold shelf', 'รอผู้จองมารับ', 1 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 5);
 insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 6, 'Just returned', 'รอขึ้นชั้น', 1 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 6);
 insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 7, 'Returning to its branch', 'ส่งคืนสาขา', 0 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 7);
 insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 8, 'Sent for a hold', 'ส่งให้ผู้จอง', 0 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 8);
 insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 9, 'Sent for a request', 'ส่งให้ผู้ขอยืม', 0 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 9);
-insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 10, 'Waiting to return to its branch', 'รอส่งคืนสาขา', 0 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 10);
+insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 10, 'Waiting to return to its branch', 'รอส่งคืนสาขา', 1 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 10);
 insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 11, 'Waiting to send for a hold', 'รอส่งให้ผู้จอง', 0 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 11);
 insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 12, 'Waiting to send for a request', 'รอส่งให้ผู้ขอยืม', 0 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 12);
-insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 26, 'On hold shelf at another branch', 'รอผู้จองมารับ (ต่างสาขา)', 0 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 26);
+insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 26, 'On hold shelf at another branch', 'รอผู้จองมารับ (ต่างสาขา)', 1 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 26);
 insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 27, 'Requested for delivery', 'รอจัดส่ง', 1 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 27);
-insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 29, 'Waiting for the requester', 'รอผู้ขอยืมมารับ', 0 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 29);
+insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 29, 'Waiting for the requester', 'รอผู้ขอยืมมารับ', 1 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 29);
 insert into lib_ciritemholdstatus (holdstatus, statusnamethai, statusnameeng) select 0, 'รอดำเนินการ', 'Waiting' from dual where not exists (select 1 from lib_ciritemholdstatus where holdstatus = 0);
 insert into lib_ciritemholdstatus (holdstatus, statusnamethai, statusnameeng) select 1, 'แจ้งผู้จองแล้ว', 'Ready for pickup' from dual where not exists (select 1 from lib_ciritemholdstatus where holdstatus = 1);
 insert into lib_ciritemholdstatus (holdstatus, statusnamethai, statusnameeng) select 2, 'รับแล้ว', 'Picked up' from dual where not exists (select 1 from lib_ciritemholdstatus where holdstatus = 2);
@@ -80,14 +81,16 @@ insert into lib_sendmail (mailid, mailtypeid, locationid, mailfrom, subject, "bo
 insert into lib_ptuserstatus (statusid, statusthainame, statusengname) select 1, 'ปกติ', 'Normal' from dual where not exists (select 1 from lib_ptuserstatus where statusid = 1);
 insert into lib_pttype (pttypeid, pttypenamethai, pttypenameeng, pttypestatus, ptgid) select 1, 'นักศึกษา', 'Student', '1', 2 from dual where not exists (select 1 from lib_pttype where pttypeid = 1);
 insert into lib_itemclass (itemclassid, itemclassname, holdflag, spccirtype, cirmaxdaycheckout, grpid) select 1, 'หนังสือ', 1, 0, 30, 0 from dual where not exists (select 1 from lib_itemclass where itemclassid = 1);
-insert into lib_itemclass (itemclassid, itemclassname, holdflag, spccirtype, cirmaxdaycheckout, grpid) select 2, 'หนังสือสำรอง', 0, 1, 1, 0 from dual where not exists (select 1 from lib_itemclass where itemclassid = 2);
+insert into lib_itemclass (itemclassid, itemclassname, holdflag, spccirtype, cirmaxdaycheckout, grpid) select 3, 'หนังสือสำรอง', 0, 1, 1, 0 from dual where not exists (select 1 from lib_itemclass where itemclassid = 3);
+-- The loan limit (days) of the general class the catalogue defines.
+update lib_itemclass set cirmaxdaycheckout = 30, spccirtype = 0 where itemclassid = 1 and cirmaxdaycheckout is null;
 insert into lib_collection (collectionid, collectionname, collectioninitial) select 1, 'ทั่วไป', 'GEN' from dual where not exists (select 1 from lib_collection where collectionid = 1);
 insert into lib_ptdefinition (pttypeid, locationid, finestatus, gracestatus, holdday, requestday, maxbibhold, maxfineblock, maxrfineblock, insurestatus)
   select 1, l.locationid, 1, 0, 3, 3, 3, 100, 100, 0 from (select 1 locationid from dual union all select 2 from dual) l;
 insert into lib_ptpolicy (pttypeid, locationid, itemclassid, maxoccup, maxrenewalborrowing, maxdayblock, renewdaybeforedue, cirperiod, cirperiodtype, fine, maxfine, grace, maxfinegrace, maxhold, maxrepeatitemhold, defaultduedate)
-  select 1, l.locationid, c.itemclassid, 5, 2, 30, 0, decode(c.itemclassid, 2, 3, 7), decode(c.itemclassid, 2, 1, 0), 5, 100, 0, 0, 3, 1, '0'
-  from (select 1 locationid from dual union all select 2 from dual) l, (select 1 itemclassid from dual union all select 2 from dual) c;
-insert into lib_itemclassfinetype (itemclassid, locationid, finetype) select c.itemclassid, l.locationid, decode(c.itemclassid, 2, 1, 0) from (select 1 locationid from dual union all select 2 from dual) l, (select 1 itemclassid from dual union all select 2 from dual) c;
+  select 1, l.locationid, c.itemclassid, 5, 2, 30, 0, decode(c.itemclassid, 3, 3, 7), decode(c.itemclassid, 3, 1, 0), 5, 100, 0, 0, 3, 1, '0'
+  from (select 1 locationid from dual union all select 2 from dual) l, (select 1 itemclassid from dual union all select 2 from dual union all select 3 from dual) c;
+insert into lib_itemclassfinetype (itemclassid, locationid, finetype) select c.itemclassid, l.locationid, decode(c.itemclassid, 3, 1, 0) from (select 1 locationid from dual union all select 2 from dual) l, (select 1 itemclassid from dual union all select 2 from dual union all select 3 from dual) c;
 insert into lib_checkblock (blockid, locationid, pttypeid, overrideflag)
   select b.n, 1, 1, 1 from (select 1 n from dual union all select 2 from dual union all select 3 from dual union all select 4 from dual union all select 5 from dual union all select 6 from dual) b;
 
@@ -98,7 +101,7 @@ insert into lib_item (itemid, barcode, bibid, callno, itemclassid, collectionid,
   select '6001-1', 'CIR0001', '6001', 'DS571 ส45', 1, 1, 1, 1, 1, 1, 350, 1, 0, 0 from dual
   union all select '6001-2', 'CIR0002', '6001', 'DS571 ส45', 1, 1, 1, 1, 1, 1, 350, 2, 0, 0 from dual
   union all select '6002-1', 'CIR0003', '6002', 'QA76.6 C67', 1, 1, 1, 1, 1, 1, 2500, 1, 0, 0 from dual
-  union all select '6002-2', 'CIR0004', '6002', 'QA76.6 C67', 2, 1, 1, 1, 1, 1, 2500, 2, 0, 0 from dual
+  union all select '6002-2', 'CIR0004', '6002', 'QA76.6 C67', 3, 1, 1, 1, 1, 1, 2500, 2, 0, 0 from dual
   union all select '6003-1', 'CIR0005', '6003', 'Z665 J66', 1, 1, 1, 1, 1, 1, 900, 1, 0, 0 from dual
   union all select '6003-2', 'CIR0006', '6003', 'Z665 J66', 1, 1, 1, 2, 2, 1, 900, 2, 0, 0 from dual;
 

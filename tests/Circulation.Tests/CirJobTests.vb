@@ -22,22 +22,133 @@ Public Class CirJobTests
         Return CType(form.GetType.GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(form), T)
     End Function
 
+    ''' <summary>Runs the screen's handler as its event would, keeping the handler's own stack on failure.</summary>
+    Private Shared Sub Raise(form As Object, handler As String, sender As Object, e As EventArgs)
+        Dim m = form.GetType.GetMethod(handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
+        Try
+            m.Invoke(form, New Object() {sender, e})
+        Catch ex As Reflection.TargetInvocationException
+            Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
+        End Try
+    End Sub
+
+    ''' <summary>Session.Answering; the messages go to the file CIR_TEST_LOG names, when set.</summary>
+    Private Shared Function Ask(answer As String, action As Action) As List(Of String)
+        Dim asked = Session.Answering(answer, action)
+        Dim log = Environment.GetEnvironmentVariable("CIR_TEST_LOG")
+        If log <> "" Then IO.File.AppendAllText(log, String.Join(vbLf & "----" & vbLf, asked) & vbLf & "=====" & vbLf)
+        Return asked
+    End Function
+
     Private Shared Sub Enter(form As Form, box As String, text As String)
         Dim tb = Ctl(Of TextBox)(form, box)
         tb.Text = text
-        Session.Raise(form, box & "_KeyDown", tb, New KeyEventArgs(Keys.Enter))
+        Raise(form, box & "_KeyDown", tb, New KeyEventArgs(Keys.Enter))
     End Sub
+
+    ''' <summary>A server-style date (Buddhist-era yyyyMMdd) some days from today.</summary>
+    Private Shared Function Day(offset As Integer) As String
+        Return Date.Today.AddDays(offset).ToString("yyyyMMdd", New Globalization.CultureInfo("th-TH"))
+    End Function
+
+    ''' <summary>Puts the item back on its shelf: no open loan, hold, transit or shelving row.</summary>
+    Private Sub Reset(itemid As String)
+        Dim p = New SQLParam(":itemid", itemid)
+        db.Execute("update lib_circulation set returndate = '25000101', returntime = '000000' where itemid = :itemid and returndate is null", p)
+        db.Execute("delete from lib_ciritemhold where itemid = :itemid or bibid = (select bibid from lib_item where itemid = :itemid2)", p, New SQLParam(":itemid2", itemid))
+        db.Execute("delete from lib_cirintransit where itemid = :itemid", p)
+        db.Execute("delete from lib_cirwaitonshelf where itemid = :itemid", p)
+        db.Execute("update lib_item set itemstatusid = 1, currentlocationid = locationid where itemid = :itemid", p)
+    End Sub
+
+    ''' <summary>An open loan of the item made some days ago, due dueIn days from today.</summary>
+    Private Function Lend(itemid As String, userid As String, checkedOut As Integer, dueIn As Integer) As String
+        Reset(itemid)
+        Dim cirid = Scalar("select lib_circulation_seq.nextval from dual")
+        db.Execute("insert into lib_circulation (cirid, userid, itemid, checkouttype, checkoutdate, checkouttime, duedate, duetime, renew, cirflag, borrofficer, periodtype) " &
+                   "values (:cirid, :userid, :itemid, '1', :co, '100000', :due, '', 0, 0, '1', '0')",
+                   New SQLParam(":cirid", cirid), New SQLParam(":userid", userid), New SQLParam(":itemid", itemid),
+                   New SQLParam(":co", Day(-checkedOut)), New SQLParam(":due", Day(dueIn)))
+        db.Execute("update lib_item set itemstatusid = 2 where itemid = :itemid", New SQLParam(":itemid", itemid))
+        Return cirid
+    End Function
 
     <Fact>
     Public Sub CheckingOutLendsTheScannedItemToThePatron()
+        Reset("6001-1")
         Dim form = Session.OpenFromMenu(menu, "mnuNormalCheckout")
-        Dim asked = Session.Answering("Yes", Sub()
-                                                 Enter(form, "txtPatroncode", "P1001")
-                                                 Enter(form, "txtBarcode", "CIR0001")
-                                             End Sub)
+        Ask("Yes", Sub()
+                                     Enter(form, "txtPatroncode", "P1001")
+                                     Enter(form, "txtBarcode", "CIR0001")
+                                 End Sub)
         Assert.Equal("1", Scalar("select count(*) from lib_circulation where itemid='6001-1' and userid=1001 and returndate is null"))
         Assert.Equal("2", Scalar("select itemstatusid from lib_item where itemid='6001-1'"))
         Assert.Contains(Ctl(Of DataGridView)(form, "dgvBorrow").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ColBorrowBarcode").Value) = "CIR0001")
         form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CheckingInAnOverdueItemChargesItsFineAndShelvesIt()
+        Dim cirid = Lend("6001-2", "1002", 10, -3)
+        Dim form = Session.OpenFromMenu(menu, "mnuCheckIN")
+        Ask("OK", Sub() Enter(form, "txtbarcode", "CIR0002"))
+        Assert.NotEqual("", Scalar("select returndate from lib_circulation where cirid = :c", New SQLParam(":c", cirid)))
+        Assert.Equal("15", Scalar("select totalmoney from lib_cirtransac where cirid = :c", New SQLParam(":c", cirid)))
+        Assert.Equal("6", Scalar("select itemstatusid from lib_item where itemid = '6001-2'"))
+        Assert.Equal("1", Scalar("select count(*) from lib_cirwaitonshelf where itemid = '6001-2'"))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BookDropReturnsOnThePickedDay()
+        Dim cirid = Lend("6003-1", "1002", 10, 2)
+        Dim form = Session.OpenFromMenu(menu, "mnuBookDrop")
+        Ctl(Of DateTimePicker)(form, "dtpDateReturn").Value = Date.Today.AddDays(-1)
+        Ask("OK", Sub() Enter(form, "txtBarcode", "CIR0005"))
+        Assert.Equal(Day(-1), Scalar("select returndate from lib_circulation where cirid = :c", New SQLParam(":c", cirid)))
+        Assert.Equal("2", Scalar("select returntype from lib_circulation where cirid = :c", New SQLParam(":c", cirid)))
+        Assert.Equal(1, Ctl(Of DataGridView)(form, "dgvReturnAll").Rows.Count)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PayingAFineClosesItUnderAnInvoice()
+        Dim cirid = Lend("6001-2", "1002", 10, -2)
+        Dim ret = Session.OpenFromMenu(menu, "mnuCheckIN")
+        Ask("OK", Sub() Enter(ret, "txtbarcode", "CIR0002"))
+        ret.Close()
+        Dim form = Session.OpenFromMenu(menu, "mnuPay")
+        Ask("OK", Sub() Enter(form, "txtPatroncode", "P1002"))
+        Dim grid = Ctl(Of DataGridView)(form, "dgvFine")
+        Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("colrfineCirID").Value) = cirid)
+        row.Cells("colrfineCheckbox").Value = True
+        Ask("Yes", Sub() Raise(form, "btnNormalPay_Click", Nothing, EventArgs.Empty))
+        Assert.Equal("0", Scalar("select count(*) from lib_cirtransac where cirid = :c and invoiceid is null and totalmoney > 0", New SQLParam(":c", cirid)))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AHeldItemWaitsForItsPatronWhenReturned()
+        Lend("6002-1", "1001", 5, 2)
+        Dim form = Session.OpenFromMenu(menu, "mnuHold")
+        Ask("Yes", Sub()
+                                     Enter(form, "txtPatroncode", "P1002")
+                                     Enter(form, "txtBarcode", "CIR0003")
+                                 End Sub)
+        Assert.Equal("1", Scalar("select count(*) from lib_ciritemhold where itemid = '6002-1' and userid = 1002 and holdstatus = 0"))
+        form.Close()
+        Dim ret = Session.OpenFromMenu(menu, "mnuCheckIN")
+        Ask("No", Sub() Enter(ret, "txtbarcode", "CIR0003"))
+        ret.Close()
+        Assert.Equal("1", Scalar("select holdstatus from lib_ciritemhold where itemid = '6002-1' and userid = 1002"))
+        Assert.Equal("5", Scalar("select itemstatusid from lib_item where itemid = '6002-1'"))
+        Dim co = Session.OpenFromMenu(menu, "mnuNormalCheckout")
+        Ask("Yes", Sub()
+                                     Enter(co, "txtPatroncode", "P1002")
+                                     Enter(co, "txtBarcode", "CIR0003")
+                                 End Sub)
+        Assert.Equal("2", Scalar("select holdstatus from lib_ciritemhold where itemid = '6002-1' and userid = 1002"))
+        Assert.Equal("1", Scalar("select count(*) from lib_circulation where itemid = '6002-1' and userid = 1002 and returndate is null"))
+        co.Close()
     End Sub
 End Class
