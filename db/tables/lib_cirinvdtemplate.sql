@@ -1,7 +1,7 @@
 CREATE TABLE lib_cirinvdtemplate (
     cirfintype VARCHAR2(255),
     cirfintypeid NUMBER,
-    cirinvdquery VARCHAR2(255),
+    cirinvdquery VARCHAR2(4000),
     cirinvdtempid NUMBER,
     locationid NUMBER,
     ownerofficer VARCHAR2(255),

@@ -4,6 +4,6 @@ CREATE TABLE lib_ptcardtemplate (
     cardtypeid NUMBER,
     createdate VARCHAR2(30),
     isdefault VARCHAR2(255),
-    template VARCHAR2(255)
+    template CLOB
 );
 CREATE SEQUENCE lib_ptcardtemplate_seq;

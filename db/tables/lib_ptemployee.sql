@@ -1,8 +1,8 @@
 CREATE TABLE lib_ptemployee (
     agenciesid NUMBER,
     empenddate VARCHAR2(30),
-    empfinnumber NUMBER,
-    empid NUMBER,
+    empfinnumber VARCHAR2(255),
+    empid VARCHAR2(255),
     empstartdate VARCHAR2(30),
     empstatus NUMBER,
     positionid NUMBER,

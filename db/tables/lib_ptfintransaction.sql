@@ -3,7 +3,7 @@ CREATE TABLE lib_ptfintransaction (
     ftbalance NUMBER,
     ftcurrentamount NUMBER,
     ftdate VARCHAR2(30),
-    ftfundtransac VARCHAR2(255),
+    ftfundtransac NUMBER,
     ftid NUMBER,
     fttime VARCHAR2(30),
     fttypeid NUMBER,

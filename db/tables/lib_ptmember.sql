@@ -3,7 +3,7 @@ CREATE TABLE lib_ptmember (
     birthdate VARCHAR2(30),
     contactaddress CLOB,
     contactpostcode VARCHAR2(255),
-    contactprovid NUMBER,
+    contactprovid VARCHAR2(50),
     email VARCHAR2(255),
     fnameeng VARCHAR2(255),
     fnamethai VARCHAR2(255),

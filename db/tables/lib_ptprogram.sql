@@ -1,8 +1,8 @@
 CREATE TABLE lib_ptprogram (
     facultyid NUMBER,
     programid NUMBER,
-    programinitialeng NUMBER,
-    programinitialthai NUMBER,
+    programinitialeng VARCHAR2(255),
+    programinitialthai VARCHAR2(255),
     programnameeng VARCHAR2(255),
     programnamethai VARCHAR2(255),
     programstatus VARCHAR2(255)
