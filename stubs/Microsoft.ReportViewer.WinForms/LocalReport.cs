@@ -102,6 +102,22 @@ namespace Microsoft.Reporting.WinForms
             }
         }
 
+        /// <summary>"Image": every page in the deviceInfo's OutputFormat, each to a stream of
+        /// createStream, as a report is printed page by page.</summary>
+        public void Render(string format, string deviceInfo, CreateStreamCallback createStream, out Warning[] warnings)
+        {
+            if (!string.Equals(format, "Image", StringComparison.OrdinalIgnoreCase))
+                throw new NotSupportedException("Rendering format not supported here: " + format);
+            var info = ParseDeviceInfo(deviceInfo);
+            var pages = Compose(info);
+            warnings = new Warning[0];
+            string mimeType, extension;
+            ImageFormat imageFormat = ImageFormatOf(info.ContainsKey("OUTPUTFORMAT") ? info["OUTPUTFORMAT"].ToUpperInvariant() : "TIFF", out mimeType, out extension);
+            for (int i = 0; i < pages.Count; i++)
+                using (var bmp = pages.ToBitmap(i, Number(info, "DPIX", 96), Number(info, "DPIY", 96)))
+                    bmp.Save(createStream("page" + (i + 1), extension, null, mimeType, true), imageFormat);
+        }
+
         /// <summary>Lays the report out as pages of the given size (hundredths of an inch).</summary>
         internal ReportPages Compose(Dictionary<string, string> deviceInfo)
         {

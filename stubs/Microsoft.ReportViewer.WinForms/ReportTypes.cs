@@ -104,4 +104,7 @@ namespace Microsoft.Reporting.WinForms
     }
 
     public delegate void SubreportProcessingEventHandler(object sender, SubreportProcessingEventArgs e);
+
+    /// <summary>Makes the stream a rendered page is written to (Render with a callback).</summary>
+    public delegate System.IO.Stream CreateStreamCallback(string name, string extension, System.Text.Encoding encoding, string mimeType, bool willSeek);
 }
