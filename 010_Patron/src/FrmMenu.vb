@@ -129,7 +129,7 @@ Public Class FrmMenu
             Case "mnuPTSearch" 'Patron Search
                 Dim myForm As Form = (
                     From c As Form In PublicVar.MainForm.MdiChildren
-                    Where TypeOf c Is FrmDash
+                    Where TypeOf c Is FrmPTSearch
                 ).FirstOrDefault
                 ' If the child form is not found
                 If myForm Is Nothing Then

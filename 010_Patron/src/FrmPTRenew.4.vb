@@ -217,7 +217,7 @@ Partial Public Class FrmPTRenew
                     tmpDateExpired = DateTime.to_ShortDate(dtuserwillexpired.Rows(i)("expiredate").ToString)
                     ' DateDiff is negative for memberships that have already expired, so those
                     ' rows are kept along with ones due within 30 days.
-                    tmpdiff = DateDiff(Microsoft.VisualBasic.DateInterval.Day, DateTime.GetServerDateTime("dd/MM/yyyy", True), tmpDateExpired)
+                    tmpdiff = DateDiff(Microsoft.VisualBasic.DateInterval.Day, CDate(DateTime.GetServerDateTime("dd/MM/yyyy", True)), tmpDateExpired)
                     ' A skipped row leaves a gap, so a page can show fewer than pageRow rows while
                     ' the number column still uses i + 1.
                     If tmpdiff > 30 Then Continue For
