@@ -201,6 +201,9 @@ Partial Public NotInheritable Class FrmSearch
             ' set binding
             BindingSource1.DataSource = resultRecord
             BindingSource1.ResetBindings(False)
+            ' Mono binds the columns to their DataPropertyName only when the grid's DataSource is set
+            dgvSearch.DataSource = Nothing
+            dgvSearch.DataSource = BindingSource1
         End If
 
         ' set page status
@@ -367,7 +370,7 @@ Partial Public NotInheritable Class FrmSearch
                     ' The enum member name, minus "_alpha" and "_browse", becomes part of the
                     ' table names below. Renaming a SearchFrom member changes which tables are
                     ' queried.
-                    name = searchType.ToString.Replace("_alpha", "").Replace("_browse", "")
+                    name = FirstName(searchType).Replace("_alpha", "").Replace("_browse", "")
             End Select
 
             Dim sqlParams As New List(Of SQLParam)
@@ -461,7 +464,7 @@ Partial Public NotInheritable Class FrmSearch
                 ' type 2.
                 strSQL = "select a.bibid from lib_ptitle a, lib_bibinfo b where a.indexid=:indexID and a.tagid='245' and b.mattypeid=2 and a.bibid=b.bibid order by a.bibid"
             Case Else
-                Dim name As String = searchBasic.searchPart.searchType.ToString.Replace("_alpha", "").Replace("_browse", "")
+                Dim name As String = FirstName(searchBasic.searchPart.searchType).Replace("_alpha", "").Replace("_browse", "")
                 ' Ordered by bibid so the lowest bib id under the heading is the one returned.
                 strSQL = "select bibid from lib_p" & name & " where indexid=:indexID order by bibid"
         End Select

@@ -87,16 +87,16 @@ Public Class SearchAdvance
         Dim searchPart As List(Of BelsaVik.AdvSearchFrom) = (From itm In _searchPart Select itm.fieldtype).Distinct().ToList()
         For Each itm In searchPart
             Select Case itm
-                Case BelsaVik.AdvSearchFrom.Author, BelsaVik.AdvSearchFrom.Subject, BelsaVik.AdvSearchFrom.Series
-                    If Not tables.Contains("lib_i" + itm.ToString()) Then
-                        tables.Add("lib_i" + itm.ToString())
+                Case BelsaVik.AdvSearchFrom.Author, BelsaVik.AdvSearchFrom.Subject, BelsaVik.AdvSearchFrom.Series, BelsaVik.AdvSearchFrom.Title
+                    If Not tables.Contains("lib_i" + FirstName(itm)) Then
+                        tables.Add("lib_i" + FirstName(itm))
                     End If
-                    If Not tables.Contains("lib_p" + itm.ToString()) Then
-                        tables.Add("lib_p" + itm.ToString())
+                    If Not tables.Contains("lib_p" + FirstName(itm)) Then
+                        tables.Add("lib_p" + FirstName(itm))
                     End If
-                    sqlWhere += "and lib_i" + itm.ToString() + ".indexid=lib_p" + itm.ToString() + ".indexid and lib_p" + itm.ToString() + ".bibid=lib_bibinfo.bibid "
+                    sqlWhere += "and lib_i" + FirstName(itm) + ".indexid=lib_p" + FirstName(itm) + ".indexid and lib_p" + FirstName(itm) + ".bibid=lib_bibinfo.bibid "
 
-                Case BelsaVik.AdvSearchFrom.Title
+                Case BelsaVik.AdvSearchFrom.JournalName
                     If Not tables.Contains("lib_ititle") Then
                         tables.Add("lib_ititle")
                     End If
@@ -200,7 +200,7 @@ Public Class SearchAdvance
                     sqlCommand(itm.group) += " lower(lib_bibisbn.normalisbnissn)"
                 Case BelsaVik.AdvSearchFrom.ItemID
                     sqlCommand(itm.group) += " lower(lib_item.itemid)"
-                Case BelsaVik.AdvSearchFrom.Title
+                Case BelsaVik.AdvSearchFrom.JournalName
                     sqlCommand(itm.group) += " lower(lib_ititle.keyword)"
                 Case BelsaVik.AdvSearchFrom.Language
                     sqlCommand(itm.group) += " lower(lib_bibinfo.lang)"
@@ -208,8 +208,8 @@ Public Class SearchAdvance
                     sqlCommand(itm.group) += " lower(lib_item.locationid)"
                 Case BelsaVik.AdvSearchFrom.Material
                     sqlCommand(itm.group) += " lower(lib_bibinfo.mattypeid)"
-                Case BelsaVik.AdvSearchFrom.Subject, BelsaVik.AdvSearchFrom.Series, BelsaVik.AdvSearchFrom.Author
-                    sqlCommand(itm.group) += " lower(lib_i" + itm.fieldtype.ToString() + ".keyword)"
+                Case BelsaVik.AdvSearchFrom.Subject, BelsaVik.AdvSearchFrom.Series, BelsaVik.AdvSearchFrom.Author, BelsaVik.AdvSearchFrom.Title
+                    sqlCommand(itm.group) += " lower(lib_i" + FirstName(itm.fieldtype) + ".keyword)"
             End Select
 
             valueCommand = itm.value

@@ -143,20 +143,20 @@ Public Class SearchBasic
                                         "(" & _
                                         "select indexid, count(distinct bibid) as hit from " & _
                                            "(" & _
-                                           "select it.indexid, pt.bibid from lib_i" & searchType.ToString & " it, lib_p" & searchType.ToString & " pt " & _
+                                           "select it.indexid, pt.bibid from lib_i" & FirstName(searchType) & " it, lib_p" & FirstName(searchType) & " pt " & _
                                             "where it.indexid=pt.indexid and lower(it.keyword) like :Keyword " & _
                                            ") " & _
                                         "group by indexid" & _
-                                        ") indx, lib_i" & searchType.ToString & " it where indx.indexid=it.indexid " & _
+                                        ") indx, lib_i" & FirstName(searchType) & " it where indx.indexid=it.indexid " & _
                                         "order by lpad(it.numbersort, 10), rpad(it.phrasesort, 100))) " & _
                                         "where numrow<=:RowStop and numrow>=:RowStart "
 
 
-                        strTotalSQL = "select count(distinct it.indexid) from lib_i" & searchType.ToString & " it, lib_p" & searchType.ToString & " pt " & _
+                        strTotalSQL = "select count(distinct it.indexid) from lib_i" & FirstName(searchType) & " it, lib_p" & FirstName(searchType) & " pt " & _
                                         "where it.indexid=pt.indexid and lower(it.keyword) like :Keyword "
 
 
-                        strFacetSQL = "select distinct pt.bibid from lib_i" & searchType.ToString & " it, lib_p" & searchType.ToString & " pt " & _
+                        strFacetSQL = "select distinct pt.bibid from lib_i" & FirstName(searchType) & " it, lib_p" & FirstName(searchType) & " pt " & _
                                         "where it.indexid=pt.indexid and lower(it.keyword) like :Keyword "
                     Else
                         strIndexSQL = "" & _
@@ -165,20 +165,20 @@ Public Class SearchBasic
                                         "(" & _
                                         "select indexid, count(distinct bibid) as hit from " & _
                                            "(" & _
-                                           "select it.indexid, pt.bibid from lib_i" & searchType.ToString & " it, lib_p" & searchType.ToString & " pt left join lib_item i on pt.bibid=i.bibid " & _
+                                           "select it.indexid, pt.bibid from lib_i" & FirstName(searchType) & " it, lib_p" & FirstName(searchType) & " pt left join lib_item i on pt.bibid=i.bibid " & _
                                             "where it.indexid=pt.indexid and lower(it.keyword) like :Keyword and i.locationid=:Location and controlstatus<>0 " & _
                                            ") " & _
                                         "group by indexid" & _
-                                        ") indx, lib_i" & searchType.ToString & " it where indx.indexid=it.indexid " & _
+                                        ") indx, lib_i" & FirstName(searchType) & " it where indx.indexid=it.indexid " & _
                                         "order by lpad(it.numbersort, 10), rpad(it.phrasesort, 100))) " & _
                                         "where numrow<=:RowStop and numrow>=:RowStart "
 
 
-                        strTotalSQL = "select count(distinct it.indexid) from lib_i" & searchType.ToString & " it, lib_p" & searchType.ToString & " pt left join lib_item i on pt.bibid=i.bibid " & _
+                        strTotalSQL = "select count(distinct it.indexid) from lib_i" & FirstName(searchType) & " it, lib_p" & FirstName(searchType) & " pt left join lib_item i on pt.bibid=i.bibid " & _
                                         "where it.indexid=pt.indexid and lower(it.keyword) like :Keyword and i.locationid=:Location and controlstatus<>0 "
 
 
-                        strFacetSQL = "select distinct pt.bibid from lib_i" & searchType.ToString & " it, lib_p" & searchType.ToString & " pt left join lib_item i on pt.bibid=i.bibid " & _
+                        strFacetSQL = "select distinct pt.bibid from lib_i" & FirstName(searchType) & " it, lib_p" & FirstName(searchType) & " pt left join lib_item i on pt.bibid=i.bibid " & _
                                         "where it.indexid=pt.indexid and lower(it.keyword) like :Keyword and i.locationid=:Location and controlstatus<>0 "
                     End If
                 Else
@@ -189,20 +189,20 @@ Public Class SearchBasic
                                         "(" & _
                                         "select indexid, count(distinct bibid) as hit from " & _
                                            "(" & _
-                                           "select it.indexid, pt.bibid from lib_i" & searchType.ToString & " it, lib_p" & searchType.ToString & " pt join (" & queryfacet & ") facet on pt.bibid=facet.bibid " & _
+                                           "select it.indexid, pt.bibid from lib_i" & FirstName(searchType) & " it, lib_p" & FirstName(searchType) & " pt join (" & queryfacet & ") facet on pt.bibid=facet.bibid " & _
                                             "where it.indexid=pt.indexid and lower(it.keyword) like :Keyword " & _
                                            ") " & _
                                         "group by indexid" & _
-                                        ") indx, lib_i" & searchType.ToString & " it where indx.indexid=it.indexid " & _
+                                        ") indx, lib_i" & FirstName(searchType) & " it where indx.indexid=it.indexid " & _
                                         "order by lpad(it.numbersort, 10), rpad(it.phrasesort, 100))) " & _
                                         "where numrow<=:RowStop and numrow>=:RowStart "
 
 
-                        strTotalSQL = "select count(distinct it.indexid) from lib_i" & searchType.ToString & " it, lib_p" & searchType.ToString & " pt join (" & queryfacet & ") facet on pt.bibid=facet.bibid " & _
+                        strTotalSQL = "select count(distinct it.indexid) from lib_i" & FirstName(searchType) & " it, lib_p" & FirstName(searchType) & " pt join (" & queryfacet & ") facet on pt.bibid=facet.bibid " & _
                                         "where it.indexid=pt.indexid and lower(it.keyword) like :Keyword "
 
 
-                        strFacetSQL = "select distinct pt.bibid from lib_i" & searchType.ToString & " it, lib_p" & searchType.ToString & " pt join (" & queryfacet & ") facet on pt.bibid=facet.bibid " & _
+                        strFacetSQL = "select distinct pt.bibid from lib_i" & FirstName(searchType) & " it, lib_p" & FirstName(searchType) & " pt join (" & queryfacet & ") facet on pt.bibid=facet.bibid " & _
                                         "where it.indexid=pt.indexid and lower(it.keyword) like :Keyword "
                     Else
                         strIndexSQL = "" & _
@@ -211,20 +211,20 @@ Public Class SearchBasic
                                         "(" & _
                                         "select indexid, count(distinct bibid) as hit from " & _
                                            "(" & _
-                                           "select it.indexid, pt.bibid from lib_i" & searchType.ToString & " it, lib_p" & searchType.ToString & " pt join (" & queryfacet & ") facet on pt.bibid=facet.bibid " & _
+                                           "select it.indexid, pt.bibid from lib_i" & FirstName(searchType) & " it, lib_p" & FirstName(searchType) & " pt join (" & queryfacet & ") facet on pt.bibid=facet.bibid " & _
                                              "left join lib_item i on pt.bibid=i.bibid where it.indexid=pt.indexid and lower(it.keyword) like :Keyword and i.locationid=:Location and controlstatus<>0 " & _
                                            ") " & _
                                         "group by indexid" & _
-                                        ") indx, lib_i" & searchType.ToString & " it where indx.indexid=it.indexid " & _
+                                        ") indx, lib_i" & FirstName(searchType) & " it where indx.indexid=it.indexid " & _
                                         "order by lpad(it.numbersort, 10), rpad(it.phrasesort, 100))) " & _
                                         "where numrow<=:RowStop and numrow>=:RowStart "
 
 
-                        strTotalSQL = "select count(distinct it.indexid) from lib_i" & searchType.ToString & " it, lib_p" & searchType.ToString & " pt join (" & queryfacet & ") facet on pt.bibid=facet.bibid " & _
+                        strTotalSQL = "select count(distinct it.indexid) from lib_i" & FirstName(searchType) & " it, lib_p" & FirstName(searchType) & " pt join (" & queryfacet & ") facet on pt.bibid=facet.bibid " & _
                                         "left join lib_item i on pt.bibid=i.bibid where it.indexid=pt.indexid and lower(it.keyword) like :Keyword and i.locationid=:Location and controlstatus<>0 "
 
 
-                        strFacetSQL = "select distinct pt.bibid from lib_i" & searchType.ToString & " it, lib_p" & searchType.ToString & " pt join (" & queryfacet & ") facet on pt.bibid=facet.bibid " & _
+                        strFacetSQL = "select distinct pt.bibid from lib_i" & FirstName(searchType) & " it, lib_p" & FirstName(searchType) & " pt join (" & queryfacet & ") facet on pt.bibid=facet.bibid " & _
                                         "left join lib_item i on pt.bibid=i.bibid where it.indexid=pt.indexid and lower(it.keyword) like :Keyword and i.locationid=:Location and controlstatus<>0 "
                     End If
                 End If
@@ -429,7 +429,7 @@ Public Class SearchBasic
 
         Select Case searchType
             Case searchType.searchName_alpha, searchType.searchAuthor_alpha, searchType.searchSubject_alpha, searchType.searchName_browse, searchType.searchAuthor_browse, searchType.searchSubject_browse
-                Dim strSearchType As String = searchType.ToString.Replace("_alpha", "").Replace("_browse", "")
+                Dim strSearchType As String = FirstName(searchType).Replace("_alpha", "").Replace("_browse", "")
                 If searchLocID = "0" Then
                     If pageNo >= 1 Then
                         strSQL = "select phrasedisplay keyword, hit, indexid from (select phrasedisplay, hit, indexid, rownum numrow from (select phrasedisplay, hit, iT.indexid from (select indexid, count(distinct bibid) hit from (select /*+ USE_MERGE(PT,IT) */ iT.indexid, pT.bibid " & _

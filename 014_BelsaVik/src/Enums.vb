@@ -403,11 +403,11 @@ Public Enum AdvSearchFrom
     Serial_Creator
     Serial_Subject
     Series
+    JournalName
     ' Cataloging's advanced-search field tags for the fields above
     Accnoitm = Accno
     CallNumberN = Callno
     ISSNISBN = ISBN
-    JournalName = title
     LANGCODE = language
     LocationID = location
     Mattype = material

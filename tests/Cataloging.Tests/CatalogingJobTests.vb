@@ -13,6 +13,9 @@ Public Class CatalogingJobTests
         menu = New Cataloging.FrmMenu
     End Sub
 
+    ''' <summary>The next bib id, as the MARC editor's save numbers a new record.</summary>
+    Friend Const NextBibId As String = "select 'b'||trim(to_char(to_number(substr(nvl(max(bibid), 'b00000000'), 2))+1, '00000000')) from lib_bibleader"
+
     Private Function Scalar(sql As String, ParamArray params() As SQLParam) As String
         Return db.GetResult(sql, params)
     End Function
@@ -29,6 +32,47 @@ Public Class CatalogingJobTests
     ''' <summary>Sets the data of the worksheet's first row of that tag.</summary>
     Private Shared Sub SetField(ByVal grid As DataGridView, ByVal tag As String, ByVal data As String)
         grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ColTag").Value) = tag).Cells("ColData").Value = data
+    End Sub
+
+    ''' <summary>A catalogued record (leader, 245, 100, bibinfo) indexed by the index service as a save does.</summary>
+    Private Function NewRecord(ByVal title As String) As String
+        Dim bibid As String = Scalar(NextBibId)
+        db.Execute("insert into lib_bibleader (bibid, leader) values (:b, '00000nam a2200000   4500')", New SQLParam(":b", bibid))
+        db.Execute("insert into lib_bibinfo (bibid, bibstatusid) values (:b, 1)", New SQLParam(":b", bibid))
+        db.Execute("insert into lib_bibdirdf (bibid, tagid, indicator1, indicator2, subfield, linenumber) values (:b, '245', '1', '0', :t, 1)", New SQLParam(":b", bibid), New SQLParam(":t", ChrW(31) & "a" & title))
+        db.Execute("insert into lib_bibdirdf (bibid, tagid, indicator1, indicator2, subfield, linenumber) values (:b, '100', '0', ' ', :a, 2)", New SQLParam(":b", bibid), New SQLParam(":a", ChrW(31) & "aสมชาย ใจดี"))
+        Assert.True(New BelsaVik.IndexApp.Service().SpecificUpdate(bibid))
+        Return bibid
+    End Function
+
+    Private Shared Function Shows(ByVal grid As DataGridView, ByVal text As String) As Boolean
+        Return grid.Rows.Cast(Of DataGridViewRow).Any(Function(r) r.Cells.Cast(Of DataGridViewCell).Any(Function(c) CStr(If(c.FormattedValue, "")).Contains(text)))
+    End Function
+
+    <Fact>
+    Public Sub C02_SearchFindsTheRecordsByKeywordAlphabetAndAdvancedSearch()
+        Dim title As String = "สืบค้น " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        NewRecord(title)
+        NewRecord(title & " เล่ม 2")
+        Dim f = Session.OpenFromMenu(menu, "nodeBrowse")
+        Dim type = Session.Find(Of ComboBox)(f, "cmbType")
+        Dim grid = Session.Find(Of DataGridView)(f, "dgvSearch")
+        Dim search = Session.Find(Of Button)(f, "btnSearch")
+        ' Keyword: both records; alphabetical: the headings from the title on
+        For Each typeKey In {New With {.index = 1, .key = title.Substring(7)}, New With {.index = 6, .key = title}}
+            type.SelectedIndex = typeKey.index
+            Session.Find(Of TextBox)(f, "txtSearch").Text = typeKey.key
+            Dim asked = Session.Answering("OK", Sub() search.PerformClick())
+            Assert.True(asked.Count = 0 AndAlso Shows(grid, title & " เล่ม 2"), typeKey.key & String.Join(" | ", asked))
+            Assert.Equal(title, CStr(grid.Rows(0).Cells("ColKey1").Value))
+        Next
+        ' Advanced: title like "เล่ม 2" (the first condition row's defaults)
+        Session.Find(Of TabControl)(f, "TabControl1").SelectedIndex = 1
+        Session.Find(Of TextBox)(f, "txtValue01").Text = title.Substring(7) & " เล่ม 2"
+        Assert.Empty(Session.Answering("OK", Sub() search.PerformClick()))
+        Assert.Equal(1, grid.Rows.Count)
+        Assert.True(Shows(grid, title & " เล่ม 2"))
+        f.Close()
     End Sub
 
     <Fact>

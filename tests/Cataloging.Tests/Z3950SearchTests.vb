@@ -11,8 +11,8 @@ Public Class Z3950SearchTests
 
     <Fact>
     Public Sub C04_SearchFindsTheIndexedRecord()
-        Dim bibid As String = "z" & Guid.NewGuid.ToString("N").Substring(0, 9)
         Dim db As New DbExecute
+        Dim bibid As String = db.GetResult(CatalogingJobTests.NextBibId)
         db.Execute("insert into lib_bibleader (bibid, leader) values (:bibid, :leader)",
                    New SQLParam(":bibid", bibid), New SQLParam(":leader", "00000nam a2200000   4500"))
         db.Execute("insert into lib_bibdirdf (bibid, tagid, indicator1, indicator2, subfield, linenumber) values (:bibid, '245', '1', '0', :title, 1)",
