@@ -336,7 +336,7 @@ insert into lib_initemplate (type, subtype, tagid, indicator1, indicator2, subfi
 insert into lib_initemplate (type, subtype, tagid, indicator1, indicator2, subfield, "require") values ('1', '101', '020', ' ', ' ', '$a', '0');
 insert into lib_initemplate (type, subtype, tagid, indicator1, indicator2, subfield, "require") values ('1', '101', '100', '0', ' ', '$a', '0');
 insert into lib_initemplate (type, subtype, tagid, indicator1, indicator2, subfield, "require") values ('1', '101', '245', '1', '0', '$a', '1');
-insert into lib_initemplate (type, subtype, tagid, indicator1, indicator2, subfield, "require") values ('1', '101', '260', ' ', ' ', '$a$b$c', '0');
+insert into lib_initemplate (type, subtype, tagid, indicator1, indicator2, subfield, "require") values ('1', '101', '260', ' ', ' ', '$a', '0');
 insert into lib_initemplate (type, subtype, tagid, indicator1, indicator2, subfield, "require") values ('1', '101', '300', ' ', ' ', '$a', '0');
 insert into lib_initemplate (type, subtype, tagid, indicator1, indicator2, subfield, "require") values ('1', '101', '650', ' ', '7', '$a', '0');
 insert into lib_bibctrlpos (posid, tagid, material, position, description) values (1, '000', '', '00-04', 'Record length');

@@ -34,11 +34,13 @@ Public Class CatalogingJobTests
         grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ColTag").Value) = tag).Cells("ColData").Value = data
     End Sub
 
-    ''' <summary>A catalogued record (leader, 245, 100, bibinfo) indexed by the index service as a save does.</summary>
+    ''' <summary>A catalogued record (leader, 001, 008, 245, 100, bibinfo) indexed by the index service as a save does.</summary>
     Private Function NewRecord(ByVal title As String) As String
         Dim bibid As String = Scalar(NextBibId)
         db.Execute("insert into lib_bibleader (bibid, leader) values (:b, '00000nam a2200000   4500')", New SQLParam(":b", bibid))
         db.Execute("insert into lib_bibinfo (bibid, bibstatusid) values (:b, 1)", New SQLParam(":b", bibid))
+        db.Execute("insert into lib_bibdirdf (bibid, tagid, subfield, linenumber) values (:b, '001', :d, 1)", New SQLParam(":b", bibid), New SQLParam(":d", bibid))
+        db.Execute("insert into lib_bibdirdf (bibid, tagid, subfield, linenumber) values (:b, '008', '670101s        th             000 0 tha d', 1)", New SQLParam(":b", bibid))
         db.Execute("insert into lib_bibdirdf (bibid, tagid, indicator1, indicator2, subfield, linenumber) values (:b, '245', '1', '0', :t, 1)", New SQLParam(":b", bibid), New SQLParam(":t", ChrW(31) & "a" & title))
         db.Execute("insert into lib_bibdirdf (bibid, tagid, indicator1, indicator2, subfield, linenumber) values (:b, '100', '0', ' ', :a, 2)", New SQLParam(":b", bibid), New SQLParam(":a", ChrW(31) & "aสมชาย ใจดี"))
         Assert.True(New BelsaVik.IndexApp.Service().SpecificUpdate(bibid))
@@ -48,6 +50,35 @@ Public Class CatalogingJobTests
     Private Shared Function Shows(ByVal grid As DataGridView, ByVal text As String) As Boolean
         Return grid.Rows.Cast(Of DataGridViewRow).Any(Function(r) r.Cells.Cast(Of DataGridViewCell).Any(Function(c) CStr(If(c.FormattedValue, "")).Contains(text)))
     End Function
+
+    <Fact>
+    Public Sub C01_DashboardCountsPendingWorkAndOpensIt()
+        ' As the shell's home window creates it: by reflection, as ItfDash, never shown
+        Dim dash As BelsaVik.ItfDash = New Cataloging.FrmDash
+        dash.loadTask()
+        Dim before As Integer = dash.getTaskCount()
+        ' A preliminary record from acquisitions, and a record catalogued offline
+        Dim bibid As String = NewRecord("เบื้องต้น " & Guid.NewGuid.ToString("N").Substring(0, 6))
+        db.Execute("update lib_bibinfo set bibstatusid=3 where bibid=:b", New SQLParam(":b", bibid))
+        Dim acqbibid As String = Scalar("select nvl(max(acqbibid), 0) + 1 from lib_acqbib")
+        db.Execute("insert into lib_acqbib (acqbibid, bibid) values (:a, :b)", New SQLParam(":a", acqbibid), New SQLParam(":b", bibid))
+        db.Execute("insert into lib_acqitem (acqbibid, itemstatus) values (:a, 13)", New SQLParam(":a", acqbibid))
+        Dim offline As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Cataloging.FrmDash).Assembly.Location), "Cataloging", "Offline")
+        IO.Directory.CreateDirectory(offline)
+        Dim file As String = IO.Path.Combine(offline, bibid & ".mrc")
+        IO.File.WriteAllText(file, "")
+        Try
+            dash.loadTask()
+        Finally
+            IO.File.Delete(file)
+        End Try
+        Assert.Equal(before + 2, dash.getTaskCount())
+        Dim topics = dash.getTaskList()
+        Assert.Equal(3, topics.Count)
+        dash.CallForm(topics(0).RowID)
+        Dim opened = BelsaVik.PublicVar.MainForm.MdiChildren.OfType(Of Cataloging.FrmPreCatalog).Single()
+        opened.Close()
+    End Sub
 
     <Fact>
     Public Sub C02_SearchFindsTheRecordsByKeywordAlphabetAndAdvancedSearch()
@@ -92,4 +123,24 @@ Public Class CatalogingJobTests
         Assert.Equal("1", Scalar("select count(*) from lib_ptitle p, lib_ititle i where p.indexid=i.indexid and p.bibid=:b and i.phrasedisplay like :t", New SQLParam(":b", bibid), New SQLParam(":t", title & "%")))
         editor.Close()
     End Sub
+    <Fact>
+    Public Sub C05_PreliminaryRecordIsFinishedInTheEditor()
+        Dim bibid As String = NewRecord("เบื้องต้น " & Guid.NewGuid.ToString("N").Substring(0, 6))
+        db.Execute("update lib_bibinfo set bibstatusid=3 where bibid=:b", New SQLParam(":b", bibid))
+        Dim list = Session.OpenFromMenu(menu, "nodePreCatList")
+        Dim grid = Session.Find(Of DataGridView)(list, "dgvPreCat")
+        Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColBibID").Value) = bibid)
+        Session.Raise(list, "dgvPreCat_CellDoubleClick", grid, New DataGridViewCellEventArgs(0, row.Index))
+        Dim editor = BelsaVik.PublicVar.MainForm.MdiChildren.OfType(Of Cataloging.FrmMarcEditor).Single(Function(f) f.BibID = bibid)
+        SetField(Session.Find(Of DataGridView)(editor, "dgvWorkSheet"), "100", "$aสมชาย ใจดี,$d2500-")
+        Dim asked = Session.Answering("OK", Sub() Run(editor, "mnuEditor_MenuSaveRecord"))
+        Assert.True(CType(editor, BelsaVik.ItfMarcEditor).SaveCompleted, String.Join(" | ", asked))
+        Assert.Equal("1", Scalar("select bibstatusid from lib_bibinfo where bibid=:b", New SQLParam(":b", bibid)))
+        Assert.Contains("2500-", Scalar("select subfield from lib_bibdirdf where bibid=:b and tagid='100'", New SQLParam(":b", bibid)))
+        editor.Close()
+        Session.Raise(list, "tsbRefresh_Click", Nothing, EventArgs.Empty)
+        Assert.DoesNotContain(grid.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ColBibID").Value) = bibid)
+        list.Close()
+    End Sub
+
 End Class
