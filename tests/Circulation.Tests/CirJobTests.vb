@@ -151,4 +151,54 @@ Public Class CirJobTests
         Assert.Equal("1", Scalar("select count(*) from lib_circulation where itemid = '6002-1' and userid = 1002 and returndate is null"))
         co.Close()
     End Sub
+
+    ''' <summary>An active copy hold of the patron on the item, first in its queue.</summary>
+    Private Function HoldOn(itemid As String, userid As String) As String
+        Dim holdid = Scalar("select lib_ciritemhold_seq.nextval from dual")
+        db.Execute("insert into lib_ciritemhold (holdid, itemid, userid, holdtype, holdstatus, holddate, holdtime, locationid, queueno) " &
+                   "values (:holdid, :itemid, :userid, 0, 0, :today, '100000', :loc, 1)",
+                   New SQLParam(":holdid", holdid), New SQLParam(":itemid", itemid), New SQLParam(":userid", userid),
+                   New SQLParam(":today", Day(0)), New SQLParam(":loc", BelsaVik.Library.LibConfig.LocationID))
+        Return holdid
+    End Function
+
+    <Fact>
+    Public Sub TheDashboardCountsOverdueLoansAndOpensTheirWarnings()
+        Lend("6003-1", "1002", 20, -5)
+        Dim form = CType(Session.OpenFromMenu(menu, "mnuDashBoard"), BelsaVik.ItfDash)
+        Dim overdue = form.getTaskList()(0)
+        Assert.True(CInt(overdue.Amount) >= 1)
+        form.CallForm(overdue.RowID)
+        Assert.IsType(Of Global.Circulation.FrmCirWarningOverdue)(BelsaVik.PublicVar.MainForm.ActiveMdiChild)
+        BelsaVik.PublicVar.MainForm.ActiveMdiChild.Close()
+        CType(form, Form).Close()
+    End Sub
+
+    <Fact>
+    Public Sub SearchingAnItemShowsWhoHasItAndItsHolds()
+        Lend("6002-2", "1001", 3, 4)
+        HoldOn("6002-2", "1002")
+        Dim form = Session.OpenFromMenu(menu, "mnuSearchItem")
+        Enter(form, "txtSearch", "CIR0004")
+        Dim row = Ctl(Of DataGridView)(form, "dgvItem").Rows(0)
+        Assert.StartsWith("P1001", CStr(row.Cells("colPatron").Value))
+        Assert.Equal("1", CStr(row.Cells("colHolds").Value))
+        Assert.Equal(1, Ctl(Of DataGridView)(form, "dgvHold").Rows.Count)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SearchingHoldsFindsThePatronsHoldAndCancelsIt()
+        Lend("6002-2", "1001", 3, 4)
+        Dim holdid = HoldOn("6002-2", "1002")
+        Dim form = Session.OpenFromMenu(menu, "mnuSearchHold")
+        Enter(form, "txtSearch", "P1002")
+        Dim grid = Ctl(Of DataGridView)(form, "dgvHold")
+        Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("colHoldid").Value) = holdid)
+        row.Cells("colCheck").Value = True
+        Ask("Yes", Sub() Raise(form, "tsbCancel_Click", Nothing, EventArgs.Empty))
+        Assert.Equal("3", Scalar("select holdstatus from lib_ciritemhold where holdid = :h", New SQLParam(":h", holdid)))
+        Assert.Equal(0, grid.Rows.Count)
+        form.Close()
+    End Sub
 End Class
