@@ -201,4 +201,39 @@ Public Class CirJobTests
         Assert.Equal(0, grid.Rows.Count)
         form.Close()
     End Sub
+
+    <Fact>
+    Public Sub RenewingALoanOnItsDueDayLendsItAnotherPeriod()
+        Dim cirid = Lend("6001-1", "1001", 7, 0)
+        Dim form = Session.OpenFromMenu(menu, "mnuNormalCheckout")
+        Ask("OK", Sub() Enter(form, "txtPatroncode", "P1001"))
+        Dim row = Ctl(Of DataGridView)(form, "dgvBorrow").Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColBorrowBarcode").Value) = "CIR0001")
+        row.Cells("colBorrowCheck").Value = True
+        Ask("Yes", Sub() Raise(form, "tsbRenew_Click", Nothing, EventArgs.Empty))
+        Assert.Equal(Day(7), Scalar("select duedate from lib_circulation where itemid = '6001-1' and returndate is null"))
+        Assert.Equal("1", Scalar("select renew from lib_circulation where itemid = '6001-1' and returndate is null"))
+        form.Close()
+    End Sub
+
+    ''' <summary>Renews the patron's loan of the barcode on the checkout screen; returns the messages shown.</summary>
+    Private Function RenewOnScreen(patroncode As String, barcode As String) As List(Of String)
+        Dim form = Session.OpenFromMenu(menu, "mnuNormalCheckout")
+        Ask("OK", Sub() Enter(form, "txtPatroncode", patroncode))
+        Dim row = Ctl(Of DataGridView)(form, "dgvBorrow").Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColBorrowBarcode").Value) = barcode)
+        row.Cells("colBorrowCheck").Value = True
+        Dim asked = Ask("No", Sub() Raise(form, "tsbRenew_Click", Nothing, EventArgs.Empty))
+        form.Close()
+        Return asked
+    End Function
+
+    <Fact>
+    Public Sub RenewalWaitsForTheDueDayAndYieldsToAHold()
+        Lend("6001-1", "1001", 4, 3)
+        Assert.Contains(RenewOnScreen("P1001", "CIR0001"), Function(m) m.Contains("ในวันกำหนดส่ง"))
+        Assert.Equal(Day(3), Scalar("select duedate from lib_circulation where itemid = '6001-1' and returndate is null"))
+        Lend("6001-1", "1001", 7, 0)
+        HoldOn("6001-1", "1002")
+        Assert.Contains(RenewOnScreen("P1001", "CIR0001"), Function(m) m.Contains("จองแบบเจาะจงรายการ"))
+        Assert.Equal("0", Scalar("select renew from lib_circulation where itemid = '6001-1' and returndate is null"))
+    End Sub
 End Class
