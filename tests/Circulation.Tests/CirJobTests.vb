@@ -236,4 +236,22 @@ Public Class CirJobTests
         Assert.Contains(RenewOnScreen("P1001", "CIR0001"), Function(m) m.Contains("จองแบบเจาะจงรายการ"))
         Assert.Equal("0", Scalar("select renew from lib_circulation where itemid = '6001-1' and returndate is null"))
     End Sub
+
+    <Fact>
+    Public Sub InHouseUseLendsForReadingAndTakesItBack()
+        Reset("6001-2")
+        db.Execute("update lib_inhouseuse set returndate = '25000101' where itemid = '6001-2' and returndate is null")
+        Dim form = Session.OpenFromMenu(menu, "mnuChkOutInhouse")
+        Ask("OK", Sub()
+                      Enter(form, "txtPatroncode", "P1001")
+                      Enter(form, "txtBarcode", "CIR0002")
+                  End Sub)
+        Assert.Equal("30", Scalar("select itemstatusid from lib_item where itemid = '6001-2'"))
+        Assert.Equal("1", Scalar("select count(*) from lib_inhouseuse where itemid = '6001-2' and userid = 1001 and returndate is null"))
+        Ask("OK", Sub() Enter(form, "txtbarcodecheckin", "CIR0002"))
+        Assert.Equal("0", Scalar("select count(*) from lib_inhouseuse where itemid = '6001-2' and returndate is null"))
+        Assert.Equal("1", Scalar("select itemstatusid from lib_item where itemid = '6001-2'"))
+        Assert.Equal(1, Ctl(Of DataGridView)(form, "dgvReturn").Rows.Count)
+        form.Close()
+    End Sub
 End Class
