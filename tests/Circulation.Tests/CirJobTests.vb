@@ -254,4 +254,25 @@ Public Class CirJobTests
         Assert.Equal(1, Ctl(Of DataGridView)(form, "dgvReturn").Rows.Count)
         form.Close()
     End Sub
+
+    <Fact>
+    Public Sub OfflineLoansAreKeptInAFileAndImportedLater()
+        Reset("6001-2")
+        Dim folder = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Global.Circulation.FrmCirOffLine).Assembly.Location), "DbOffline")
+        IO.Directory.CreateDirectory(folder)
+        For Each f In IO.Directory.GetFiles(folder) : IO.File.Delete(f) : Next
+        Dim offline = Session.OpenFromMenu(menu, "mnuCirOffline")
+        Enter(offline, "txtPatronID", "P1001")
+        Enter(offline, "txtBarcode", "CIR0002")
+        Enter(offline, "txtBarcode", "NOSUCHCODE")
+        Assert.Equal(2, Ctl(Of DataGridView)(offline, "dgvBorrow").Rows.Count)
+        offline.Close()
+        Dim import = Session.OpenFromMenu(menu, "mnuCirImport")
+        Assert.Equal(2, Ctl(Of DataGridView)(import, "dgvBorrow").Rows.Count)
+        Ask("Yes", Sub() Raise(import, "tsbImport_Click", Nothing, EventArgs.Empty))
+        Assert.Equal("1", Scalar("select count(*) from lib_circulation where itemid = '6001-2' and userid = 1001 and returndate is null"))
+        Assert.Equal("1", Ctl(Of ToolStripLabel)(import, "lblcountSuccess").Text)
+        Assert.Contains("NOSUCHCODE", IO.File.ReadAllText(IO.Path.Combine(folder, "CirOfflineImpFailed.xml")))
+        import.Close()
+    End Sub
 End Class
