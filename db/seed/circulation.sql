@@ -17,6 +17,8 @@ insert ignore into lib_parameter (`key`, value) values ('CirRDCounterPriority', 
 insert ignore into lib_parameter (`key`, value) values ('CirRDroundcount', '1');
 insert ignore into lib_parameter (`key`, value) values ('ddtimeelapsed', '1');
 insert ignore into lib_parameter (`key`, value) values ('InsurePercent', '0');
+-- Mail (hold and request notices, warnings) goes to this machine's SMTP sink (stubs/files/serve.sh).
+insert ignore into lib_parameter (`key`, value) values ('SMTP', '127.0.0.1');
 insert ignore into lib_parameter (`key`, value) values ('InsureType', '0');
 
 insert into lib_location (locationid, locationinitial, locationnamethai, locationnameeng, locationstatus, locationtel, lostday)
@@ -80,6 +82,8 @@ insert into lib_sendmail (mailid, mailtypeid, locationid, mailfrom, subject, "bo
 
 insert into lib_ptuserstatus (statusid, statusthainame, statusengname) select 1, 'ปกติ', 'Normal' from dual where not exists (select 1 from lib_ptuserstatus where statusid = 1);
 insert into lib_pttype (pttypeid, pttypenamethai, pttypenameeng, pttypestatus, ptgid) select 1, 'นักศึกษา', 'Student', '1', 2 from dual where not exists (select 1 from lib_pttype where pttypeid = 1);
+-- Students may ask for copies held at another branch (the request across branches).
+update lib_pttype set borlibflag = 1 where pttypeid = 1;
 insert into lib_itemclass (itemclassid, itemclassname, holdflag, spccirtype, cirmaxdaycheckout, grpid) select 1, 'หนังสือ', 1, 0, 30, 0 from dual where not exists (select 1 from lib_itemclass where itemclassid = 1);
 insert into lib_itemclass (itemclassid, itemclassname, holdflag, spccirtype, cirmaxdaycheckout, grpid) select 3, 'หนังสือสำรอง', 0, 1, 1, 0 from dual where not exists (select 1 from lib_itemclass where itemclassid = 3);
 -- The loan limit (days) of the general class the catalogue defines.

@@ -58,6 +58,7 @@ Public Class CirJobTests
         db.Execute("delete from lib_ciritemhold where itemid = :itemid or bibid = (select bibid from lib_item where itemid = :itemid2)", p, New SQLParam(":itemid2", itemid))
         db.Execute("delete from lib_cirintransit where itemid = :itemid", p)
         db.Execute("delete from lib_cirwaitonshelf where itemid = :itemid", p)
+        db.Execute("delete from lib_ciritemrequest where itemid = :itemid", p)
         db.Execute("update lib_item set itemstatusid = 1, currentlocationid = locationid where itemid = :itemid", p)
     End Sub
 
@@ -274,5 +275,59 @@ Public Class CirJobTests
         Assert.Equal("1", Ctl(Of ToolStripLabel)(import, "lblcountSuccess").Text)
         Assert.Contains("NOSUCHCODE", IO.File.ReadAllText(IO.Path.Combine(folder, "CirOfflineImpFailed.xml")))
         import.Close()
+    End Sub
+
+    ''' <summary>Works as the officer of another branch for the action.</summary>
+    Private Shared Sub AtBranch(locationid As String, action As Action)
+        Dim home = BelsaVik.Library.LibConfig.LocationID
+        BelsaVik.Library.LibConfig.LocationID = locationid
+        Try
+            action()
+        Finally
+            BelsaVik.Library.LibConfig.LocationID = home
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub APatronAsksForACopyOfAnotherBranch()
+        Reset("6003-2")
+        Dim form = Session.OpenFromMenu(menu, "mnuBorOtherLib")
+        Ask("Yes", Sub()
+                      Enter(form, "txtPatroncode", "P1001")
+                      Enter(form, "txtBarcode", "CIR0006")
+                  End Sub)
+        Assert.Equal("12", Scalar("select itemstatusid from lib_item where itemid = '6003-2'"))
+        Assert.Equal("0", Scalar("select requestflag from lib_ciritemrequest where itemid = '6003-2' and userid = 1001"))
+        Assert.Equal("2 1", Scalar("select concat(sourceid, ' ', destinationid) from lib_cirintransit where itemid = '6003-2' and status = 1"))
+        Assert.Equal(1, Ctl(Of DataGridView)(form, "dgvBorrow").Rows.Count)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ARequestedCopyIsSentReceivedAndFoundWaiting()
+        Reset("6003-2")
+        Dim asking = Session.OpenFromMenu(menu, "mnuBorOtherLib")
+        Ask("Yes", Sub()
+                      Enter(asking, "txtPatroncode", "P1001")
+                      Enter(asking, "txtBarcode", "CIR0006")
+                  End Sub)
+        asking.Close()
+        AtBranch("2", Sub()
+                          Dim send = Session.OpenFromMenu(menu, "mnuReqWaitingTransit")
+                          Assert.Contains(Ctl(Of DataGridView)(send, "dgvRequestforLoan").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("colRLoanitemid").Value) = "6003-2")
+                          Ask("OK", Sub() Enter(send, "txtSendbarcode", "CIR0006"))
+                          send.Close()
+                      End Sub)
+        Assert.Equal("9", Scalar("select itemstatusid from lib_item where itemid = '6003-2'"))
+        Dim receive = Session.OpenFromMenu(menu, "mnuWaitingReceive")
+        Ask("OK", Sub() Enter(receive, "txtReceiveBarcode", "CIR0006"))
+        receive.Close()
+        Assert.Equal("29", Scalar("select itemstatusid from lib_item where itemid = '6003-2'"))
+        Assert.Equal("1", Scalar("select requestflag from lib_ciritemrequest where itemid = '6003-2' and userid = 1001"))
+        Dim search = Session.OpenFromMenu(menu, "mnuSearchRequest")
+        Ctl(Of TextBox)(search, "txtsearchBarcode").Text = "CIR0006"
+        Ask("OK", Sub() Raise(search, "txtsearch_KeyDown", Ctl(Of TextBox)(search, "txtsearchBarcode"), New KeyEventArgs(Keys.Enter)))
+        Assert.Equal(1, Ctl(Of DataGridView)(search, "dgvSearchResult").Rows.Count)
+        search.Close()
     End Sub
 End Class
