@@ -12,11 +12,7 @@ Public NotInheritable Class FrmHome
         InitializeComponent()
     End Sub
 
-    ''' <summary>
-    ''' Reloads the notes and the dashboard tasks (called on load and on a language change).
-    ''' </summary>
-    Public Overrides Sub Refresh()
-        MyBase.Refresh()
+    Private Sub FrmHome_Load(sender As Object, e As EventArgs) Handles Me.Load
         uscNote.loadNotes()
         loadDashboard()
     End Sub

@@ -86,9 +86,22 @@ Public Class UscMainHeader
 
     Public Overrides Sub Refresh()
         MyBase.Refresh()
+        If enabling Then Return
 
         createMainMenu()
         updateMainMenu(NevigateState.First)
+    End Sub
+
+    ''' <summary>
+    ''' Mono's Control.OnEnabledChanged calls Refresh, where Windows only repaints, and each modal
+    ''' window disables and enables the main window again: the menus are built on the language
+    ''' switch's Refresh alone, not on those.
+    ''' </summary>
+    Private enabling As Boolean
+    Protected Overrides Sub OnEnabledChanged(e As EventArgs)
+        enabling = True
+        MyBase.OnEnabledChanged(e)
+        enabling = False
     End Sub
 #End Region
 
