@@ -89,6 +89,8 @@ insert into lib_itemclass (itemclassid, itemclassname, holdflag, spccirtype, cir
 -- The loan limit (days) of the general class the catalogue defines.
 update lib_itemclass set cirmaxdaycheckout = 30, spccirtype = 0 where itemclassid = 1 and cirmaxdaycheckout is null;
 insert into lib_collection (collectionid, collectionname, collectioninitial) select 1, 'ทั่วไป', 'GEN' from dual where not exists (select 1 from lib_collection where collectionid = 1);
+-- A lost copy of the general collection costs a 50 baht processing fee and its price once.
+update lib_collection set feelost = '50', mullost = '1' where collectionid = '1' and feelost is null;
 insert into lib_ptdefinition (pttypeid, locationid, finestatus, gracestatus, holdday, requestday, maxbibhold, maxfineblock, maxrfineblock, insurestatus)
   select 1, l.locationid, 1, 0, 3, 3, 3, 100, 100, 0 from (select 1 locationid from dual union all select 2 from dual) l;
 insert into lib_ptpolicy (pttypeid, locationid, itemclassid, maxoccup, maxrenewalborrowing, maxdayblock, renewdaybeforedue, cirperiod, cirperiodtype, fine, maxfine, grace, maxfinegrace, maxhold, maxrepeatitemhold, defaultduedate)

@@ -59,6 +59,7 @@ Public Class CirJobTests
         db.Execute("delete from lib_cirintransit where itemid = :itemid", p)
         db.Execute("delete from lib_cirwaitonshelf where itemid = :itemid", p)
         db.Execute("delete from lib_ciritemrequest where itemid = :itemid", p)
+        db.Execute("delete from lib_cirinformlost where cirid in (select cirid from lib_circulation where itemid = :itemid)", p)
         db.Execute("update lib_item set itemstatusid = 1, currentlocationid = locationid where itemid = :itemid", p)
     End Sub
 
@@ -329,5 +330,42 @@ Public Class CirJobTests
         Ask("OK", Sub() Raise(search, "txtsearch_KeyDown", Ctl(Of TextBox)(search, "txtsearchBarcode"), New KeyEventArgs(Keys.Enter)))
         Assert.Equal(1, Ctl(Of DataGridView)(search, "dgvSearchResult").Rows.Count)
         search.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AJustReturnedItemGoesBackOnItsShelfWhenScanned()
+        Reset("6001-2")
+        db.Execute("update lib_item set itemstatusid = 6 where itemid = '6001-2'")
+        db.Execute("insert into lib_cirwaitonshelf (itemid, locationid, flag) values ('6001-2', 1, '0')")
+        Dim form = Session.OpenFromMenu(menu, "mnuJustreturn")
+        Dim grid = Ctl(Of DataGridView)(form, "dgvItemHold")
+        Assert.Contains(grid.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("colbarcode").Value) = "CIR0002")
+        Ask("OK", Sub() Enter(form, "txtBarcode", "CIR0002"))
+        Assert.Equal("1", Scalar("select itemstatusid from lib_item where itemid = '6001-2'"))
+        Assert.DoesNotContain(grid.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("colbarcode").Value) = "CIR0002")
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ALostLoanIsReportedAndPaidFor()
+        Dim cirid = Lend("6002-1", "1002", 5, 2)
+        Dim form = Session.OpenFromMenu(menu, "mnuLost")
+        Ask("OK", Sub() Enter(form, "txtPatroncode", "P1002"))
+        Dim grid = Ctl(Of DataGridView)(form, "dgvCheckout")
+        Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("colCheckoutcirid").Value) = cirid)
+        grid.CurrentCell = row.Cells("colInformLost")
+        Ask("Yes", Sub() Raise(form, "dgvCheckout_CellClick", grid, New DataGridViewCellEventArgs(grid.Columns("colInformLost").Index, row.Index)))
+        Assert.Equal("35", Scalar("select itemstatusid from lib_item where itemid = '6002-1'"))
+        Dim notice = Application.OpenForms.OfType(Of Global.Circulation.FrmCirDoc).Single
+        notice.Close()
+        Dim lost = Ctl(Of DataGridView)(form, "dgvlost")
+        Assert.Equal(1, lost.Rows.Count)
+        lost.CurrentCell = lost.Rows(0).Cells("collostbarcode")
+        Ask("OK", Sub() Raise(form, "dgvlost_CellDoubleClick", lost, New DataGridViewCellEventArgs(0, 0)))
+        Ctl(Of RadioButton)(form, "rbtLibAcq").Checked = True
+        Ask("Yes", Sub() Raise(form, "btnPayLost_Click", Nothing, EventArgs.Empty))
+        Assert.Equal(0, lost.Rows.Count)
+        Assert.Equal("2550", Scalar("select sum(paymoney) from lib_cirtransac where cirid = :c and invoiceid is not null", New SQLParam(":c", cirid)))
+        form.Close()
     End Sub
 End Class
