@@ -27,23 +27,18 @@ Public Class Z3950IndexTests
 
     <Fact>
     Public Sub SavedRecordIsIndexedThenReplaced()
-        Dim bibid As String = "z" & Guid.NewGuid.ToString("N").Substring(0, 9)
+        Dim word As String = "w" & Guid.NewGuid.ToString("N").Substring(0, 9)
+        Dim bibid As String = TestSupport.AddBib("245|10|$aFirst " & word & " /")
         Dim db As New DbExecute
-        db.Execute("insert into lib_bibleader (bibid, leader) values (:bibid, :leader)",
-                   New SQLParam(":bibid", bibid), New SQLParam(":leader", "00000nam a2200000   4500"))
-        db.Execute("insert into lib_bibdirdf (bibid, tagid, indicator1, indicator2, subfield, linenumber) values (:bibid, '245', '1', '0', :title, 1)",
-                   New SQLParam(":bibid", bibid), New SQLParam(":title", ChrW(31) & "aFirst " & bibid & " /"))
-        db.Execute("insert into lib_bibindex (bibid) values (:bibid)", New SQLParam(":bibid", bibid))
-        Assert.Equal("", db.GetError)
 
         Assert.True(New IndexZ39.Service().SpecificUpdate(bibid))
-        Assert.Equal(1UI, Hits("First " & bibid))
+        Assert.Equal(1UI, Hits("First " & word))
         Assert.Equal("1", db.GetResult("select indexz39 from lib_bibindex where bibid=:bibid", New SQLParam(":bibid", bibid)))
 
         db.Execute("update lib_bibdirdf set subfield=:title where bibid=:bibid",
-                   New SQLParam(":title", ChrW(31) & "aSecond " & bibid & " /"), New SQLParam(":bibid", bibid))
+                   New SQLParam(":title", ChrW(31) & "aSecond " & word & " /"), New SQLParam(":bibid", bibid))
         Assert.True(New IndexZ39.Service().SpecificUpdate(bibid))
-        Assert.Equal(0UI, Hits("First " & bibid))
-        Assert.Equal(1UI, Hits("Second " & bibid))
+        Assert.Equal(0UI, Hits("First " & word))
+        Assert.Equal(1UI, Hits("Second " & word))
     End Sub
 End Class

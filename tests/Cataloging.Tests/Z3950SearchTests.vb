@@ -1,5 +1,3 @@
-Imports BelsaVik.Database
-
 ''' <summary>
 ''' Z39.50 copy cataloguing (C04): FrmZSearch searches the servers of lib_zserver (Zebra, as test.sh
 ''' starts it) for a record that the index service put there.
@@ -11,15 +9,11 @@ Public Class Z3950SearchTests
 
     <Fact>
     Public Sub C04_SearchFindsTheIndexedRecord()
-        Dim db As New DbExecute
-        Dim bibid As String = db.GetResult(CatalogingJobTests.NextBibId)
-        db.Execute("insert into lib_bibleader (bibid, leader) values (:bibid, :leader)",
-                   New SQLParam(":bibid", bibid), New SQLParam(":leader", "00000nam a2200000   4500"))
-        db.Execute("insert into lib_bibdirdf (bibid, tagid, indicator1, indicator2, subfield, linenumber) values (:bibid, '245', '1', '0', :title, 1)",
-                   New SQLParam(":bibid", bibid), New SQLParam(":title", ChrW(31) & "aCopy " & bibid & " /"))
+        Dim word As String = "w" & Guid.NewGuid.ToString("N").Substring(0, 9)
+        Dim bibid As String = AddBib("245|10|$aCopy " & word & " /")
         Assert.True(New BelsaVik.IndexZ39.Service().SpecificUpdate(bibid))
 
-        Dim f As New Cataloging.FrmZSearch("Title", bibid)
+        Dim f As New Cataloging.FrmZSearch("Title", word)
         f.Show()
         Dim grid = Session.Find(Of DataGridView)(f, "dgvSearch")
         Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColAddress").Value) = "127.0.0.1")
@@ -30,7 +24,7 @@ Public Class Z3950SearchTests
 
         Assert.Equal("1/1", CStr(row.Cells("ColCount").Value))
         Assert.Equal(1, f.getResult.Count)
-        Assert.Contains("Copy " & bibid, Text.Encoding.UTF8.GetString(f.getResult(0).Data))
+        Assert.Contains("Copy " & word, Text.Encoding.UTF8.GetString(f.getResult(0).Data))
         f.Close()
     End Sub
 End Class
