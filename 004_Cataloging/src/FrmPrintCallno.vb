@@ -1011,8 +1011,14 @@ Public NotInheritable Class FrmPrintCallno
                     Case ContentAlignment.TopCenter : printFormat.Alignment = StringAlignment.Center
                     Case ContentAlignment.TopRight : printFormat.Alignment = StringAlignment.Far
                 End Select
-                ' The text box is inset 1 mm on each side of the label.
-                e.Graphics.DrawString(labelDetail.CallNumber, font, Brushes.Black, New RectangleF(x + 1, y + 1, labelSize.Width - 2, labelSize.Height - 2), printFormat)
+                ' The text box is inset 1 mm on each side of the label. Mono loses or misplaces
+                ' text laid out in a rectangle on a printer page, so the text is drawn on an
+                ' image the size of lblImg (pixels) that goes on the label in its place.
+                Dim textImage As New Bitmap(lblImg.ClientRectangle.Width, lblImg.ClientRectangle.Height)
+                Using g As Graphics = Graphics.FromImage(textImage)
+                    g.DrawString(labelDetail.CallNumber, font, Brushes.Black, New RectangleF(100 / 25.4F, 100 / 25.4F, textImage.Width - 200 / 25.4F, textImage.Height - 200 / 25.4F), printFormat)
+                End Using
+                e.Graphics.DrawImage(textImage, New RectangleF(x, y, labelSize.Width, labelSize.Height))
                 ' The dashed border is drawn only around filled labels.
                 If dLabelConfig.labelBorder Then
                     Dim p As New Pen(Color.Gray, 0.2)

@@ -143,4 +143,51 @@ Public Class CatalogingJobTests
         list.Close()
     End Sub
 
+    <Fact>
+    Public Sub C06_DuplicateIsMergedIntoTheMainRecord()
+        Dim title As String = "ผนวก " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim main As String = NewRecord(title)
+        Dim dup As String = NewRecord(title)
+        db.Execute("insert into lib_bibdirdf (bibid, tagid, indicator1, indicator2, subfield, linenumber) values (:b, '650', ' ', '7', :s, 3)", New SQLParam(":b", dup), New SQLParam(":s", ChrW(31) & "aการจัดหมวดหมู่"))
+        db.Execute("insert into lib_item (itemid, barcode, bibid, copy) values (:i, :c, :b, 1)", New SQLParam(":i", "m" & dup), New SQLParam(":c", "M" & dup), New SQLParam(":b", dup))
+        Dim f = Session.OpenFromMenu(menu, "nodeMergeBib")
+        Session.Find(Of ToolStrip)(f, "ToolStrip1").Items("tstMainBib").Text = main
+        Session.Raise(f, "tsbMainLoad_Click", Nothing, EventArgs.Empty)
+        Session.Find(Of ToolStrip)(f, "ToolStrip2").Items("tstMergeBib").Text = dup
+        Session.Raise(f, "tsbMergeLoad_Click", Nothing, EventArgs.Empty)
+        Dim asked = Session.Answering("Yes", Sub() Session.Raise(f, "btnMerge_Click", Nothing, EventArgs.Empty))
+        Assert.Equal(2, asked.Count)
+        ' The 650 (mergeable, ticked) joins the main record, the item moves, the duplicate retires
+        Assert.Equal("1", Scalar("select count(*) from lib_bibdirdf where bibid=:b and tagid='650'", New SQLParam(":b", main)))
+        Assert.Equal(main, Scalar("select bibid from lib_item where itemid=:i", New SQLParam(":i", "m" & dup)))
+        Assert.Equal("0", Scalar("select bibstatusid from lib_bibinfo where bibid=:b", New SQLParam(":b", dup)))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub C07_CallNumberLabelIsPrintedAndLogged()
+        Dim bibid As String = NewRecord("ลาเบล " & Guid.NewGuid.ToString("N").Substring(0, 6))
+        Dim barcode As String = "L" & bibid
+        db.Execute("insert into lib_item (itemid, barcode, bibid, callno, unit, copy) values (:i, :c, :b, 'QA76.73 .V5 2010', '2', 3)", New SQLParam(":i", "l" & bibid), New SQLParam(":c", barcode), New SQLParam(":b", bibid))
+        Dim f = Session.OpenFromMenu(menu, "nodeCallno")
+        Session.Find(Of TextBox)(f, "txtBarcode").Text = barcode
+        Session.Raise(f, "btnInsert_Click", Nothing, EventArgs.Empty)
+        Dim grid = Session.Find(Of DataGridView)(f, "dgvItem")
+        ' The call number broken at its spaces, then volume and copy (not Thai: V. and C.)
+        Assert.Equal(String.Join(vbNewLine, "QA76.73.V5", "2010", "V.2", "C.3"), CStr(grid.Rows(0).Cells("ColCallno").Value))
+        ' Dragged from the list onto the first label of the sheet, then printed
+        Dim sheet = Session.Find(Of Panel)(f, "pnlLabel")
+        Dim partType As Type = GetType(Cataloging.FrmPrintCallno).GetNestedType("LabelPart", Reflection.BindingFlags.NonPublic)
+        Dim part As Object = Activator.CreateInstance(partType)
+        partType.GetProperty("CallNumber").SetValue(part, grid.Rows(0).Cells("ColCallno").Value)
+        partType.GetProperty("ItemID").SetValue(part, "l" & bibid)
+        Dim dragged = CType(Activator.CreateInstance(GetType(List(Of )).MakeGenericType(partType)), IList)
+        dragged.Add(part)
+        Session.Raise(f, "lbl_DragDrop", sheet.Controls(0), New DragEventArgs(New DataObject(dragged), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+        ' The label printer setting is empty: the default printer (the PDF printer) prints it
+        Session.Answering("OK", Sub() Session.Raise(f, "tsbPrint_Click", Nothing, EventArgs.Empty))
+        Assert.Equal(CStr(grid.Rows(0).Cells("ColCallno").Value), Scalar("select callno from lib_itemlabel where itemid=:i", New SQLParam(":i", "l" & bibid)))
+        f.Close()
+    End Sub
+
 End Class
