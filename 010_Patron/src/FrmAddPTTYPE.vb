@@ -32,7 +32,7 @@ Public Class FrmAddPTTYPE
                 cboPTType.DataSource = dt
                 cboPTType.ValueMember = "PTTYPEID"
                 cboPTType.DisplayMember = "PTTYPENAME"
-                cboPTType.SelectedValue = "0"
+                cboPTType.SelectedValue = CDec("0")
             End If
         End If
     End Sub

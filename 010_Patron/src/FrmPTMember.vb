@@ -200,7 +200,8 @@ Public Class FrmPTMember
         If memberid = "" Then
             member.Memberid = PTMember.GenMemberID()
             If member.Memberid = "" Then Return False
-            member.Picpath = UploadPhoto(member.Memberid)
+            ' A patron without a photo has the server's default one (the card screens know its name).
+            member.Picpath = If(UploadPhoto(member.Memberid), "default.jpg")
             If Not member.Insert() Then Return False
             memberid = member.Memberid
         Else
@@ -210,6 +211,8 @@ Public Class FrmPTMember
         If mode = OpenMode.Add Then mode = OpenMode.Edit
         For Each tp As TabPage In tabUsers.TabPages
             Dim uc As UCUser = CType(tp.Controls(0), UCUser)
+            ' A card whose tab was never opened was never loaded, so nothing of it changed.
+            If Not uc.Created Then Continue For
             uc.PTMemberID = memberid
             If Not uc.SaveUserCheck() Then
                 tabUsers.SelectedTab = tp

@@ -53,6 +53,7 @@ Public Class FrmPTRefill
     End Sub
 
     Private Sub LoadHistory()
+        dgvHistory.CurrentCell = Nothing
         dgvHistory.Rows.Clear()
         Dim dt As DataTable = New PTDeposit(userid).PTfinTransacHistory()
         If dt Is Nothing Then Exit Sub
@@ -107,7 +108,8 @@ Public Class FrmPTRefill
     ''' <summary>Only the latest transaction may be cancelled, and a cancellation not again.</summary>
     Private Sub tsbCancelInvoice_Click(sender As Object, e As EventArgs) Handles tsbCancelInvoice.Click
         If dgvHistory.CurrentRow Is Nothing Then Exit Sub
-        If dgvHistory.CurrentRow.Index <> 0 OrElse dgvHistory.CurrentRow.Cells("colfttypeid").Value.ToString = CInt(PTDeposit.PTFinType.CancelInvoice).ToString Then
+        Dim latest As Long = dgvHistory.Rows.Cast(Of DataGridViewRow).Max(Function(r) CLng(r.Cells("colftid").Value))
+        If CLng(dgvHistory.CurrentRow.Cells("colftid").Value) <> latest OrElse dgvHistory.CurrentRow.Cells("colfttypeid").Value.ToString = CInt(PTDeposit.PTFinType.CancelInvoice).ToString Then
             MessageBox.Show(getMessage("ยกเลิกได้เฉพาะรายการล่าสุดที่ยังไม่ถูกยกเลิก"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If

@@ -17,7 +17,7 @@ Partial Public Class UCUser
 
             ' memberid is kept in a field here; the rest of the load reads the record through
             ' user.
-            cbostatus.SelectedValue = user.UserStatus
+            cbostatus.SelectedValue = CDec(user.UserStatus)
             txtUsercode.Text = user.Barcode
             memberid = user.Memberid
 
@@ -74,7 +74,7 @@ Partial Public Class UCUser
             End If
 
 
-            cboLocation.SelectedValue = user.LocationID
+            cboLocation.SelectedValue = CDec(user.LocationID)
             ' The group is matched as a string because the group combo's value column comes from a
             ' DataTable.
             cboPTGroup.SelectedValue = user.PTGroupID.ToString
@@ -82,7 +82,7 @@ Partial Public Class UCUser
             ' handler is called directly. It runs before cboPTType is assigned below.
             cboPTGroup_SelectionChangeCommitted(cboPTGroup, New EventArgs)
             Try
-                cboPTType.SelectedValue = user.PTTypeID
+                cboPTType.SelectedValue = CDec(user.PTTypeID)
             Catch ex As Exception
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "08", 3, 2, 3) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End Try
@@ -176,10 +176,10 @@ Partial Public Class UCUser
 
                         Try
                             If UserEmp.Position <> "" Then
-                                cboPosition.SelectedValue = UserEmp.Position
+                                cboPosition.SelectedValue = CDec(UserEmp.Position)
                             Else
                                 ' An empty position selects value 0.
-                                cboPosition.SelectedValue = 0
+                                cboPosition.SelectedValue = CDec(0)
                             End If
                         Catch ex As Exception
                             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "08", 3, 2, 6) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -228,7 +228,7 @@ Partial Public Class UCUser
                             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "08", 3, 2, 8) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         End Try
                         If UserStud.Level <> "" Then
-                            cboLevel.SelectedValue = UserStud.Level
+                            cboLevel.SelectedValue = CDec(UserStud.Level)
                         End If
                         ' Faculty and program are filled only when a program id exists. Each tag
                         ' holds the id and each text holds the name.
@@ -242,7 +242,7 @@ Partial Public Class UCUser
                         UserExt = New PTExtPerson(userid)
                         ' An empty ExtType is not Nothing, so it is still assigned to the combo.
                         If Not IsNothing(UserExt.ExtType) Then
-                            cboExtPersonType.SelectedValue = UserExt.ExtType
+                            cboExtPersonType.SelectedValue = CDec(Val(UserExt.ExtType))
                         End If
 
                         txtexthost.Text = UserExt.HostName
@@ -319,7 +319,7 @@ Partial Public Class UCUser
             cbostatus.ValueMember = "ID"
             cbostatus.DisplayMember = "NAME"
             ' New or unmatched records default to status 1.
-            cbostatus.SelectedValue = 1
+            cbostatus.SelectedValue = CDec(1)
         End If
 
     End Sub

@@ -121,7 +121,7 @@ Partial Public Class UCUser
 
                         MessageBox.Show("ไม่อนุญาตให้ลบสมาชิก เนื่องจาก" & msg)
                         cbostatus.Enabled = True
-                        cbostatus.SelectedValue = user.UserStatus
+                        cbostatus.SelectedValue = CDec(user.UserStatus)
                         cbostatus.Focus()
                         Return False
                     End If
