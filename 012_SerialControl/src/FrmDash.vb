@@ -256,7 +256,7 @@ Public NotInheritable Class FrmDash
     Private Sub dgvDash_RowPrePaint(sender As Object, e As DataGridViewRowPrePaintEventArgs) Handles dgvDash.RowPrePaint
         ' Numbers are written at paint time, so they follow the displayed row index and need no
         ' upkeep in loadDash.
-        dgvDash.Rows(e.RowIndex).Cells("ColNo").Value = e.RowIndex + 1
+        If Not Equals(dgvDash.Rows(e.RowIndex).Cells("ColNo").Value, e.RowIndex + 1) Then dgvDash.Rows(e.RowIndex).Cells("ColNo").Value = e.RowIndex + 1
     End Sub
 
     Private Sub tsbRefresh_Click(sender As Object, e As EventArgs) Handles tsbRefresh.Click

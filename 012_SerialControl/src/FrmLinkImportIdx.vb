@@ -286,7 +286,7 @@ Public Class FrmLinkImportIdx
     Private Sub DtgSearch_RowPrePaint(sender As Object, e As DataGridViewRowPrePaintEventArgs) Handles DtgSearch.RowPrePaint
         ' Numbering is recomputed on every paint, so the No column follows the current row order
         ' after the user sorts.
-        Me.DtgSearch.Rows(e.RowIndex).Cells("ColNo").Value = e.RowIndex + 1
+        If Not Equals(Me.DtgSearch.Rows(e.RowIndex).Cells("ColNo").Value, e.RowIndex + 1) Then Me.DtgSearch.Rows(e.RowIndex).Cells("ColNo").Value = e.RowIndex + 1
     End Sub
 
     Private Sub FrmLinkImportIdx_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing

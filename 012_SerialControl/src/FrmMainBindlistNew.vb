@@ -375,7 +375,7 @@ Public NotInheritable Class FrmMainBindlistNew
     ' With page 2 at 20 per page, row index 4 is numbered 25. Requires the page-size text to be
     ' numeric.
     starter = (pageNo - 1) * CInt(tscPage.Text)
-    Me.DtgBindlist.Rows.Item(e.RowIndex).Cells("ColNoList").Value = (starter + e.RowIndex + 1).ToString("#,##0")
+    If Not Equals(Me.DtgBindlist.Rows.Item(e.RowIndex).Cells("ColNoList").Value, (starter + e.RowIndex + 1).ToString("#,##0")) Then Me.DtgBindlist.Rows.Item(e.RowIndex).Cells("ColNoList").Value = (starter + e.RowIndex + 1).ToString("#,##0")
   End Sub
 
   Private Sub ChbList_CheckedChanged(sender As Object, e As EventArgs) Handles ChbList.CheckedChanged
@@ -609,7 +609,7 @@ Public NotInheritable Class FrmMainBindlistNew
   Private Sub DtgSentLst_RowPrePaint(ByVal sender As Object, e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles DtgSentLst.RowPrePaint
     Dim starter As Integer = 0
     starter = (pageNo1 - 1) * CInt(tscPage1.Text)
-    Me.DtgSentLst.Rows.Item(e.RowIndex).Cells("ColNoSt").Value = (starter + e.RowIndex + 1).ToString("#,##0")
+    If Not Equals(Me.DtgSentLst.Rows.Item(e.RowIndex).Cells("ColNoSt").Value, (starter + e.RowIndex + 1).ToString("#,##0")) Then Me.DtgSentLst.Rows.Item(e.RowIndex).Cells("ColNoSt").Value = (starter + e.RowIndex + 1).ToString("#,##0")
   End Sub
 
   Private Sub ChkCkList_CheckedChanged(sender As Object, e As EventArgs) Handles ChkCkList.CheckedChanged

@@ -101,7 +101,7 @@ Partial Public NotInheritable Class FrmMainClaim
         ' Row numbers continue across pages. For example, the first row of page 2 at 20 per page
         ' shows 21.
         nolist = (pageNo1 - 1) * CInt(tscPage1.Text)
-        Me.dgvdata.Rows(e.RowIndex).Cells("ColNolist").Value = (nolist + e.RowIndex + 1).ToString("#,##0")
+        If Not Equals(Me.dgvdata.Rows(e.RowIndex).Cells("ColNolist").Value, (nolist + e.RowIndex + 1).ToString("#,##0")) Then Me.dgvdata.Rows(e.RowIndex).Cells("ColNolist").Value = (nolist + e.RowIndex + 1).ToString("#,##0")
 
 
     End Sub

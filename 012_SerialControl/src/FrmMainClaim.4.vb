@@ -160,12 +160,12 @@ Partial Public NotInheritable Class FrmMainClaim
         ' Continues numbering across pages. On page 3 with 20 rows per page, row index 0 shows 41.
         ' tscPage.Text must be numeric.
         i = (pageNo - 1) * CInt(tscPage.Text)
-        DtgClaimlist.Rows(e.RowIndex).Cells("ColClaimList").Value = (i + e.RowIndex + 1).ToString("#,##0")
+        If Not Equals(DtgClaimlist.Rows(e.RowIndex).Cells("ColClaimList").Value, (i + e.RowIndex + 1).ToString("#,##0")) Then DtgClaimlist.Rows(e.RowIndex).Cells("ColClaimList").Value = (i + e.RowIndex + 1).ToString("#,##0")
     End Sub
 
     Private Sub DtgvSetClaim_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles DtgvSetClaim.RowPrePaint
         ' Reassigned on every paint, so the list renumbers from 1 after rows are removed.
-        DtgvSetClaim.Rows(e.RowIndex).Cells("ColSntNo").Value = e.RowIndex + 1
+        If Not Equals(DtgvSetClaim.Rows(e.RowIndex).Cells("ColSntNo").Value, e.RowIndex + 1) Then DtgvSetClaim.Rows(e.RowIndex).Cells("ColSntNo").Value = e.RowIndex + 1
     End Sub
     ''' <summary>
     ''' Cancels each ticked claim by setting checkstatus to 49, then writes history code 22 for it.

@@ -168,7 +168,7 @@ Partial Public NotInheritable Class FrmMainClaim
         ' example, page 3 with 20 per page and row index 4 shows 45. tscPage2.Text must hold a
         ' number.
         ln = (pageNo2 - 1) * CInt(tscPage2.Text)
-        dtgSearch.Rows(e.RowIndex).Cells("ColHno").Value = (ln + e.RowIndex + 1).ToString("#,##0")
+        If Not Equals(dtgSearch.Rows(e.RowIndex).Cells("ColHno").Value, (ln + e.RowIndex + 1).ToString("#,##0")) Then dtgSearch.Rows(e.RowIndex).Cells("ColHno").Value = (ln + e.RowIndex + 1).ToString("#,##0")
     End Sub
 #End Region
 

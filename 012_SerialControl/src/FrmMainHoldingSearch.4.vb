@@ -460,7 +460,7 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
     Private Sub dgvMainHold_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles dgvMainHold.RowPrePaint
         ' Numbers rows from 1 within the current page on every repaint, so the number does not
         ' include the page offset.
-        dgvMainHold.Rows(e.RowIndex).Cells("ColNolist").Value = e.RowIndex + 1
+        If Not Equals(dgvMainHold.Rows(e.RowIndex).Cells("ColNolist").Value, e.RowIndex + 1) Then dgvMainHold.Rows(e.RowIndex).Cells("ColNolist").Value = e.RowIndex + 1
     End Sub
 
     Private Sub Navigate1_Click(sender As Object, e As EventArgs) Handles tsbLast1.Click, tsbNext1.Click, tsbPrev1.Click, tsbFirst1.Click

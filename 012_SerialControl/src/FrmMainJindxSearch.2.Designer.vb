@@ -420,6 +420,8 @@ Partial Class FrmMainJindxSearch
         Me.TableLayoutPanel3.Controls.Add(Me.Label4, 1, 0)
         Me.TableLayoutPanel3.Controls.Add(Me.Label3, 0, 0)
         Me.TableLayoutPanel3.Name = "TableLayoutPanel3"
+        For i As Integer = 1 To 8 : Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.AutoSize)) : Next
+        Me.TableLayoutPanel3.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.AutoSize))
         '
         'Label8
         '

@@ -234,7 +234,7 @@ Partial Public NotInheritable Class FrmMainJindxSearch
 
     Private Sub dgvMainIndex_RowPrePaint(sender As Object, e As DataGridViewRowPrePaintEventArgs) Handles dgvMainIndex.RowPrePaint
         ' The number comes from the row's position on screen, so each page starts again at 1.
-        dgvMainIndex.Rows(e.RowIndex).Cells("ColNolist").Value = e.RowIndex + 1
+        If Not Equals(dgvMainIndex.Rows(e.RowIndex).Cells("ColNolist").Value, e.RowIndex + 1) Then dgvMainIndex.Rows(e.RowIndex).Cells("ColNolist").Value = e.RowIndex + 1
     End Sub
 
     Private Sub dgvMainIndex_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvMainIndex.CellContentClick

@@ -620,7 +620,7 @@ Public Class FrmMergeCheck
     ''' follows the display order without being stored.
     ''' </summary>
     Private Sub dgvMerge_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles dgvMerge.RowPrePaint
-        dgvMerge.Rows(e.RowIndex).Cells(0).Value = e.RowIndex + 1
+        If Not Equals(dgvMerge.Rows(e.RowIndex).Cells(0).Value, e.RowIndex + 1) Then dgvMerge.Rows(e.RowIndex).Cells(0).Value = e.RowIndex + 1
     End Sub
 
     Private Sub cmbEn1_1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbEn1_1.SelectedIndexChanged

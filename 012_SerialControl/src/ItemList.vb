@@ -206,7 +206,7 @@ Public Class ItemList
     Private Sub dgvItem_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles dgvItem.RowPrePaint
         ' Numbers follow the displayed row index, so they restart at 1 on every page and follow
         ' the grid's sort.
-        dgvItem.Rows(e.RowIndex).Cells("ColNo").Value = e.RowIndex + 1
+        If Not Equals(dgvItem.Rows(e.RowIndex).Cells("ColNo").Value, e.RowIndex + 1) Then dgvItem.Rows(e.RowIndex).Cells("ColNo").Value = e.RowIndex + 1
     End Sub
 
     Private Sub cmbLocation_SelectionChangeCommit(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbLocation.SelectionChangeCommitted

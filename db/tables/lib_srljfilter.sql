@@ -5,5 +5,7 @@ CREATE TABLE lib_srljfilter (
     lang VARCHAR2(255),
     locationid NUMBER,
     source VARCHAR2(255),
-    title VARCHAR2(255)
+    title VARCHAR2(255),
+    pubbeyear VARCHAR2(30),
+    checkinid NUMBER
 );

@@ -25,7 +25,7 @@ CREATE TABLE lib_srlmarcholding (
     enumlev5 VARCHAR2(255),
     enumlev6 VARCHAR2(255),
     expectdate VARCHAR2(30),
-    freqid NUMBER,
+    freqid VARCHAR2(10),
     holdingid VARCHAR2(50),
     indexingflag VARCHAR2(255),
     leader VARCHAR2(255),

@@ -1,3 +1,0 @@
-CREATE TABLE lib_srljmacindex (
-    checkinid NUMBER
-);
