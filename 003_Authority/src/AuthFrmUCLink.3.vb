@@ -10,7 +10,7 @@ Partial Public NotInheritable Class AuthFrmUCLink
     ''' database is replaced by type_id two lines down. The same form instance is returned for the
     ''' caller to show.
     ''' </summary>
-    Public Function getForm(ByVal bib_tag As String, ByVal auth_data As String, ByVal type_id As String, ByVal auth_id As String, ByVal flag As String, ByVal form_type As String) As Form
+    Public Function getForm(ByVal bib_tag As String, ByVal auth_data As String, ByVal type_id As String, ByVal auth_id As String, ByVal flag As String, ByVal form_type As String) As Form Implements BelsaVik.ItfLinkAuth.getForm
         ' CheckAuthorityTag reads AuthFlag, which is only assigned below. During this call it
         ' still holds whatever value it had before.
         CheckAuthorityTag(bib_tag)

@@ -61,23 +61,11 @@ Partial Public NotInheritable Class AuthFrmUCLink : Inherits BelsaVik._inheritFo
     Friend WithEvents Column1 As System.Windows.Forms.DataGridViewImageColumn
     Friend WithEvents colEditAuth As System.Windows.Forms.DataGridViewImageColumn
 
-    Private AuthTagName As String
-    Private AuthType As String
-    ''' <summary>
-    ''' VB names are case-insensitive, so this field also answers to AuthTypeName. Adding a member
-    ''' with that spelling anywhere in this partial class would clash with it.
-    ''' </summary>
-    Private AuthTYpeName As String
-    Private AuthID As String
-    Private AuthStatus As String
     Private dt_traverse As DataTable
-    Private SearchFlag As String
     Private Return_Auth_Data As String
     Private Return_Auth_ID As String
     Private Return_Auth_Heading As String
     Private Return_Auth_Tag As String
-    Private Return_Indc2 As String
-    Private Return_SeeID As String
     ''' <summary>
     ''' As fields, the adapter, reader, command and connection outlive any single method. Each must
     ''' be closed or disposed explicitly by the code that opens it, since leaving a method does not

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class DialogInport
+Partial Class DialogImport
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.

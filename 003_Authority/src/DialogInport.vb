@@ -1,4 +1,4 @@
-Public Class DialogInport
+Public Class DialogImport
     ''' <summary>
     ''' Replace maps to Yes and Merge to No, since DialogResult has no replace or merge values.
     ''' </summary>

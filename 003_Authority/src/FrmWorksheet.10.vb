@@ -5,7 +5,6 @@ Partial Public Class FrmWorksheet
     Inherits BelsaVik._inheritForm
     Implements BelsaVik.ItfAuthority
 
-    Private SubfieldCode As String
 
 
 #Region "ParameterString"

@@ -457,6 +457,47 @@ Partial Public Class FrmWorksheet
 
     End Function
 
+    ''' <summary>The type combo's text for a type id: its Thai or English name, as LoadAuthType lists it.</summary>
+    Function GetTypeData(ByVal type_id As String) As String
+        For Each dr As DataRow In Dt_AuthType.Select("TYPEID = '" & Replace(type_id, "'", "''") & "'")
+            Return dr.Item(If(Word_Lang = "en", "TYPENAMEENG", "TYPENAMETHAI")).ToString
+        Next
+        Return ""
+    End Function
+
+    ''' <summary>The tag combo's text for a main tag of a type, as LoadDropDownTag lists it; "0" is the prompt.</summary>
+    Function GetTagData(ByVal type_id As String, ByVal tag_id As String) As String
+        If Dt_AuthTag Is Nothing Then Return ""
+        For Each dr As DataRow In Dt_AuthTag.Select("TAGID = '" & Replace(tag_id, "'", "''") & "' and (TYPEID = '" & Replace(type_id, "'", "''") & "' or TAGID = '0')")
+            Return TagText(dr)
+        Next
+        Return ""
+    End Function
+
+    Private Function TagText(ByVal dr As DataRow) As String
+        Dim detail As String = dr.Item(If(Word_Lang = "en", "TAGDETAILENG", "TAGDETAILTHAI")).ToString
+        If dr.Item("TAGID").ToString = "0" Then Return detail
+        Return dr.Item("TAGID").ToString & " : " & detail
+    End Function
+
+    ''' <summary>The language combo's text for a language code (LoadAuthLang lists the English names).</summary>
+    Function GetLanguageData(ByVal lang_code As String) As String
+        If Dt_AuthLang Is Nothing Then Return ""
+        For Each dr As DataRow In Dt_AuthLang.Select("LANGCODE = '" & Replace(lang_code, "'", "''") & "'")
+            Return dr.Item("LANGNAMEENG").ToString
+        Next
+        Return ""
+    End Function
+
+    ''' <summary>Lists in the tag combo the prompt and the main tags of one authority type.</summary>
+    Sub LoadDropDownTag(ByVal type_id As String)
+        If Dt_AuthTag Is Nothing Then Exit Sub
+        tscTag.Items.Clear()
+        For Each dr As DataRow In Dt_AuthTag.Select("TAGID = '0' or TYPEID = '" & Replace(type_id, "'", "''") & "'")
+            tscTag.Items.Add(TagText(dr))
+        Next
+    End Sub
+
     Private Sub getAllTemplate()
         FunctionID = 4
 

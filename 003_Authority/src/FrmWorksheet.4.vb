@@ -4,8 +4,7 @@ Imports Oracle.ManagedDataAccess.Client
 Partial Public Class FrmWorksheet
     Inherits BelsaVik._inheritForm
 
-    Private AuthorityID, AuthorityTag, AuthorityTagBefore, AuthorityTypeID, AuthoritySeeStatus, AuthoritySeeAlsoStatus, AuthorityLinkLang, AuthoritySeeID,
-    AuthorityMainContent, AuthorityOPACContent, AuthorityHeading, AuthorityLang, AuthorityIndc1, AuthorityIndc2, AuthorityStatus, AuthorityMHStatus, SubfieldCode As String
+    Private AuthorityID As String
 
 
     ''' <summary>

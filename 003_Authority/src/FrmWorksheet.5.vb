@@ -8,7 +8,6 @@ Partial Public Class FrmWorksheet
 
     '------------------------------
     '------------------------------
-    Dim SubfieldCode As String
     '------------------------------
 
     ''' <summary>

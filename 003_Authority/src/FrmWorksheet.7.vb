@@ -8,14 +8,12 @@ Partial Public Class FrmWorksheet
 
     Private Sub SaveRec()
 
-        Dim FCP As New FunctionControlProcess
-        Dim FCGsql As New FunctionGenerateSQL
-        Dim FCgAR As New FunctionControlgenAuthRec
-        Dim FCCV As New FunctionControlConvertValue
-        Dim FCIsr As New FunctionControlInsertRecord
+        Dim FCP As New FcProcess
+        Dim FCGsql As New FcGenerateSQL
+        Dim FCgAR As New FcGenerateAuthRec
+        Dim FCCV As New fcConvertView
 
         Dim FCRValue As Boolean = False
-        Dim FCFrmVal As New FrmValidate
 
         Dim strSQL As String
         Dim strReturn As String
@@ -275,7 +273,7 @@ Partial Public Class FrmWorksheet
                     Dim PrecordSaved As Boolean = False
 
                     If AuthorityTypeID = "2" Then
-                        PrecordSaved = FCgAR.Insert_Subdivision_Control(AuthorityIndex, AuthorityID)
+                        FCgAR.Insert_Subdivision_Control(AuthorityIndex, AuthorityID)
                     End If
 
                     '5) Get the accessory to insert the linkage record when complete save.
@@ -341,7 +339,7 @@ Partial Public Class FrmWorksheet
 
             Case "new"
                 'Generate findID and insert a new record to library database.
-                Dim findID As String = FCgAR.Generate_Authority(AuthorityTypeID, AuthorityTag, AuthorityIndc1, AuthorityIndc2, AuthorityMainContent, "0", tstLeader.Text, Authority_008, False)
+                Dim findID As String = FCgAR.Generate_Authority(AuthorityTypeID, AuthorityTag, AuthorityIndc1, AuthorityIndc2, AuthorityMainContent, "0", tstLeader.Text, Authority_008, False, "2")
                 AuthorityID = findID
                 AuthorityStatus = "2"
 

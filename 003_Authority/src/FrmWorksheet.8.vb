@@ -6,7 +6,6 @@ Partial Public Class FrmWorksheet
     Inherits BelsaVik._inheritForm
     Implements BelsaVik.ItfAuthority
 
-    Private AuthorityStatusAfter As String
 
     Private Sub genLeader()
         FunctionID = 21

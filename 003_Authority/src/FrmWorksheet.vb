@@ -104,7 +104,6 @@ Partial Public Class FrmWorksheet
     Private AuthorityIndc2 As String
     Private Authority_008 As String
     Private AuthorityStatus As String
-    Private SubfieldCode As String
     Private DT_TEMP_AUTHORITY As DataTable
     Private DT_TEMP_4XX As DataTable
     Private Dt_AuthExp As DataTable
@@ -130,7 +129,6 @@ Partial Public Class FrmWorksheet
     Private requireTags As List(Of String)
 #Region "ItfAuthority"
 
-    Private AuthorityStatusAfter As String
 
     ''' <summary>
     ''' These ADO.NET objects are fields, so every method of the form and any background worker
