@@ -78,16 +78,18 @@ insert into lib_ptofficerrole (roleid, roleinitial) values (67, 'SRLPRIVFLAG');
 insert into lib_ptofficerrole (roleid, roleinitial) values (68, 'WORKSHEETPRIVFLAG');
 insert into lib_ptofficeraccess (offgrpid, roleid) select 1, roleid from lib_ptofficerrole;
 -- The menu bar's modules (menuorder > 0) and the parts switched on without a menu of their own.
-insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (1, 'Circulation', '\Circulation\Circulation.exe', 1, 1);
-insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (2, 'Cataloging', '\Cataloging\Cataloging.exe', 1, 2);
-insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (3, 'Acquisition', '\Acquisition\Acquisition.exe', 1, 3);
-insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (4, 'Serial Control', '\SerialControl\SerialControl.exe', 1, 4);
-insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (5, 'Authority', '\Authority\Authority.exe', 1, 5);
-insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (6, 'Patron', '\Patron\Patron.exe', 1, 6);
-insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (25, 'Receive Books', '\CreateList\CreateList.exe', 1, 7);
-insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (26, 'Prepare to Send', '\CreateList\CreateList.exe', 1, 8);
-insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (7, 'Policy Management', '\PolicyManagement\PolicyManagement.exe', 1, 9);
-insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (8, 'Administrative Tool', '\AdministrativeTool\AdministrativeTool.exe', 1, 10);
+-- Paths with '/': Mono names an assembly loaded from a path with backslashes by that whole path, and
+-- the shortcuts find a module's form by its program's file name.
+insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (1, 'Circulation', '/Circulation/Circulation.exe', 1, 1);
+insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (2, 'Cataloging', '/Cataloging/Cataloging.exe', 1, 2);
+insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (3, 'Acquisition', '/Acquisition/Acquisition.exe', 1, 3);
+insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (4, 'Serial Control', '/SerialControl/SerialControl.exe', 1, 4);
+insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (5, 'Authority', '/Authority/Authority.exe', 1, 5);
+insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (6, 'Patron', '/Patron/Patron.exe', 1, 6);
+insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (25, 'Receive Books', '/CreateList/CreateList.exe', 1, 7);
+insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (26, 'Prepare to Send', '/CreateList/CreateList.exe', 1, 8);
+insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (7, 'Policy Management', '/PolicyManagement/PolicyManagement.exe', 1, 9);
+insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (8, 'Administrative Tool', '/AdministrativeTool/AdministrativeTool.exe', 1, 10);
 insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (11, 'Card Template', null, 1, 0);
 insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (27, 'Self Check', null, 1, 0);
 insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (29, 'Resource Delivery', null, 1, 0);

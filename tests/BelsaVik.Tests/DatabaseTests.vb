@@ -41,7 +41,7 @@ Public Class DatabaseTests
         ' FrmMain.getInstalledModule reads sysid with Field(Of Decimal).
         Dim dt As DataTable = New Database.DbExecute().GetRows("select sysid, systemname, executepath from lib_systemcontrol where useflag=1 and menuorder>0 order by menuorder")
         Assert.Equal(1D, Assert.IsType(Of Decimal)(dt.Rows(0)("sysid")))
-        Assert.Equal("\Circulation\Circulation.exe", dt.Rows(0)("executepath"))
+        Assert.Equal("/Circulation/Circulation.exe", dt.Rows(0)("executepath"))
         Assert.Contains(26D, dt.Rows.Cast(Of DataRow).Select(Function(r) CDec(r("sysid"))))
     End Sub
 
