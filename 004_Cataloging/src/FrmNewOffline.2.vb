@@ -31,7 +31,7 @@ Partial Public Class FrmNewOffline
         ' Add menutab and submenu items.
         Dim MatItems = From mt As MatType In [Enum].GetValues(GetType(MatType)).Cast(Of MatType).Distinct
                        Where mt > 0
-                       Select New ToolStripMenuItem(mt.ToString) With {.Tag = mt}
+                       Select New ToolStripMenuItem(FirstName(mt)) With {.Tag = mt}
 
         cmsTemplate.Items.Clear()
         ' Only enum members above zero are listed, sorted by name, so the default template follows

@@ -349,10 +349,10 @@ Public Class CatData
                 Me("CntyNameEng") = value
             End Set
         End Property
-        ' The name the offline worksheet reads the code by
+        ' The code as the offline worksheet reads it in an 008 (the table's "#" is a blank there)
         Public ReadOnly Property Symbol As String
             Get
-                Return CntyCode
+                Return CntyCode.Replace("#", " ")
             End Get
         End Property
     End Class

@@ -330,9 +330,9 @@ insert into lib_country (cntycode, cntynamethai, cntynameeng) values ('xxu', '�
 insert into lib_country (cntycode, cntynamethai, cntynameeng) values ('enk', 'อังกฤษ', 'England');
 insert into lib_country (cntycode, cntynamethai, cntynameeng) values ('ja#', 'ญี่ปุ่น', 'Japan');
 insert into lib_country (cntycode, cntynamethai, cntynameeng) values ('cc#', 'จีน', 'China');
-insert into lib_initemplate (type, subtype, tagid, indicator1, indicator2, subfield, "require") values ('1', '101', 'ldr', '', '', '00000nam#a2200000#a#4500', '1');
+insert into lib_initemplate (type, subtype, tagid, indicator1, indicator2, subfield, "require") values ('1', '101', 'LDR', '', '', '00000nam#a2200000#a#4500', '1');
 insert into lib_initemplate (type, subtype, tagid, indicator1, indicator2, subfield, "require") values ('1', '101', '001', '', '', 'b#######', '1');
-insert into lib_initemplate (type, subtype, tagid, indicator1, indicator2, subfield, "require") values ('1', '101', '008', '', '', '######s########th#############000#0#tha#d', '1');
+insert into lib_initemplate (type, subtype, tagid, indicator1, indicator2, subfield, "require") values ('1', '101', '008', '', '', '######s########th############000#0#tha#d', '1');
 insert into lib_initemplate (type, subtype, tagid, indicator1, indicator2, subfield, "require") values ('1', '101', '020', ' ', ' ', '$a', '0');
 insert into lib_initemplate (type, subtype, tagid, indicator1, indicator2, subfield, "require") values ('1', '101', '100', '0', ' ', '$a', '0');
 insert into lib_initemplate (type, subtype, tagid, indicator1, indicator2, subfield, "require") values ('1', '101', '245', '1', '0', '$a', '1');

@@ -40,7 +40,7 @@ Public Class CatalogingJobTests
         db.Execute("insert into lib_bibleader (bibid, leader) values (:b, '00000nam a2200000   4500')", New SQLParam(":b", bibid))
         db.Execute("insert into lib_bibinfo (bibid, bibstatusid) values (:b, 1)", New SQLParam(":b", bibid))
         db.Execute("insert into lib_bibdirdf (bibid, tagid, subfield, linenumber) values (:b, '001', :d, 1)", New SQLParam(":b", bibid), New SQLParam(":d", bibid))
-        db.Execute("insert into lib_bibdirdf (bibid, tagid, subfield, linenumber) values (:b, '008', '670101s        th             000 0 tha d', 1)", New SQLParam(":b", bibid))
+        db.Execute("insert into lib_bibdirdf (bibid, tagid, subfield, linenumber) values (:b, '008', '670101s        th            000 0 tha d', 1)", New SQLParam(":b", bibid))
         db.Execute("insert into lib_bibdirdf (bibid, tagid, indicator1, indicator2, subfield, linenumber) values (:b, '245', '1', '0', :t, 1)", New SQLParam(":b", bibid), New SQLParam(":t", ChrW(31) & "a" & title))
         db.Execute("insert into lib_bibdirdf (bibid, tagid, indicator1, indicator2, subfield, linenumber) values (:b, '100', '0', ' ', :a, 2)", New SQLParam(":b", bibid), New SQLParam(":a", ChrW(31) & "aสมชาย ใจดี"))
         Assert.True(New BelsaVik.IndexApp.Service().SpecificUpdate(bibid))
@@ -187,6 +187,57 @@ Public Class CatalogingJobTests
         ' The label printer setting is empty: the default printer (the PDF printer) prints it
         Session.Answering("OK", Sub() Session.Raise(f, "tsbPrint_Click", Nothing, EventArgs.Empty))
         Assert.Equal(CStr(grid.Rows(0).Cells("ColCallno").Value), Scalar("select callno from lib_itemlabel where itemid=:i", New SQLParam(":i", "l" & bibid)))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub C08_UnionCatalogueRecordIsFoundAndOpened()
+        ' A member library sends a record, as the MARC editor's upload does
+        Dim title As String = "สหบรรณานุกรม " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim uc As New Cataloging.UnionCatalog
+        Assert.True(uc.OpenConnection())
+        Dim librarian = uc.getLogon("ucadmin", "ucadmin")
+        Dim marc As String = MarcRecord.Build("00000nam a2200000 a 4500", "001u" & title.GetHashCode, "24510$a" & title & " /$cสมชาย ใจดี", "100  $aสมชาย ใจดี")
+        Assert.True(uc.save2UC(librarian.SessionID, librarian.LocationID, Text.Encoding.UTF8.GetBytes(marc), Nothing, "", ""))
+        ' Found by its title, and the exact match opens in a MARC editor
+        Dim f = Session.OpenFromMenu(menu, "nodeFindUC")
+        Session.WaitFor(Function() CBool(f.GetType.GetField("isConnect", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+        Session.Find(Of ToolStrip)(f, "ToolStrip1").Items("tstSearch").Text = title
+        Session.Raise(f, "tsbSearch_Click", f, EventArgs.Empty)
+        Assert.Equal(title, CStr(Session.Find(Of DataGridView)(f, "dgvSearch").Rows(0).Cells("ColKey").Value))
+        Dim editor = BelsaVik.PublicVar.MainForm.MdiChildren.OfType(Of Cataloging.FrmMarcEditor).Last()
+        Assert.Contains(Session.Find(Of DataGridView)(editor, "dgvWorkSheet").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ColData").Value).Contains(title))
+        editor.Close()
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub C09_OfflineWorksheetIsSavedAsAMarcFile()
+        Dim title As String = "ออฟไลน์ " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        ' The offline copy of the dictionaries that the login writes
+        Dim copy As New BelsaVik.ManageFile
+        copy.WriteParameter() : copy.WriteBibTag() : copy.WriteSubfield() : copy.WriteIndicator() : copy.WriteLanguage() : copy.WriteCountry() : copy.WriteTemplate()
+        BelsaVik.PublicVar.OfflineMode = True
+        Dim f As Form
+        Try
+            f = Session.OpenFromMenu(New Cataloging.FrmMenu, "nodeNewOffline")
+        Finally
+            BelsaVik.PublicVar.OfflineMode = False
+        End Try
+        SetField(Session.Find(Of DataGridView)(f, "dgvWorkSheet"), "245", "$a" & title)
+        SetField(Session.Find(Of DataGridView)(f, "dgvWorkSheet"), "008", "######s2567####th############000#0#tha#d")
+        Dim asked = Session.Answering("OK", Sub() Session.Raise(f, "btnSave_Click", Nothing, EventArgs.Empty))
+        Dim file As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Cataloging.FrmMenu).Assembly.Location), "Cataloging", "Offline", Session.Find(Of TextBox)(f, "txtBibID").Text & ".mrc")
+        Assert.True(IO.File.Exists(file), String.Join(" | ", asked))
+        Try
+            Dim lines = IO.File.ReadAllLines(file)
+            ' The title, then the ISO 2709 record (numbered in its own 001)
+            Assert.Equal(title, lines(0))
+            Assert.Contains(ChrW(30) & IO.Path.GetFileNameWithoutExtension(file) & ChrW(30), lines(1))
+            Assert.Contains(ChrW(31) & "a" & title, lines(1))
+        Finally
+            IO.File.Delete(file)
+        End Try
         f.Close()
     End Sub
 
