@@ -173,8 +173,8 @@ Public Class CatalogingJobTests
         Session.Find(Of TextBox)(f, "txtBarcode").Text = barcode
         Session.Raise(f, "btnInsert_Click", Nothing, EventArgs.Empty)
         Dim grid = Session.Find(Of DataGridView)(f, "dgvItem")
-        ' The call number broken at its spaces, then volume and copy (not Thai: V. and C.)
-        Assert.Equal(String.Join(vbNewLine, "QA76.73.V5", "2010", "V.2", "C.3"), CStr(grid.Rows(0).Cells("ColCallno").Value))
+        ' The call number broken at its spaces, then volume and copy (a Thai record: ล. and ฉ.)
+        Assert.Equal(String.Join(vbNewLine, "QA76.73.V5", "2010", "ล.2", "ฉ.3"), CStr(grid.Rows(0).Cells("ColCallno").Value))
         ' Dragged from the list onto the first label of the sheet, then printed
         Dim sheet = Session.Find(Of Panel)(f, "pnlLabel")
         Dim partType As Type = GetType(Cataloging.FrmPrintCallno).GetNestedType("LabelPart", Reflection.BindingFlags.NonPublic)
