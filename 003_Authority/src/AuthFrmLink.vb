@@ -392,7 +392,7 @@ Public Class AuthFrmLink
     ''' Builds the one-row icon tables and reads Subfieldcode. Bind_Result, SearchByID, the cell
     ''' click and Convert_Content all use them, so this must run before any search.
     ''' </summary>
-    Private Sub AuthFrmLink_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AuthFrmLink_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'เอาไว้เขียนใน code เพื่อให้รู้สถานะของระเบียนอำนาจ
         dt_pic_complete.Columns.Add("authid", GetType(String))
         dt_pic_complete.Columns.Add("authsymbol", GetType(Bitmap))

@@ -10,7 +10,7 @@ Public Class AuthFrmLinkTag
     Dim strSQL As String = ""
     Dim dt As DataTable
 
-    Private Sub AuthFrmLinkTag_Load(sender As Object, e As EventArgs)
+    Private Sub AuthFrmLinkTag_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         LoadLinkTagBib()
         LoadLinkTagArticle()
     End Sub

@@ -99,7 +99,7 @@ Public Class AuthFrmManageLinkBib
         cmbTagDetail.DisplayMember = "TAGNAME"
     End Sub
 
-    Private Sub AuthFrmManageLinkBib_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub AuthFrmManageLinkBib_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Select Case Flag
             Case "insert"
             Case "edit"

@@ -33,7 +33,7 @@ Public Class AuthFrmManagePolicy
         End Get
     End Property
 
-    Private Sub AuthFrmManagePolicy_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub AuthFrmManagePolicy_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim strR As String = "1"
 
         Select Case Flag

@@ -27,6 +27,8 @@ Partial Class FrmMenu
         Dim TreeNode2 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode("Create authority record")
         Dim TreeNode3 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode("Search authority records")
         Dim TreeNode4 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode("Manage category")
+        Dim TreeNode5 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode("Manage Authority Tag")
+        Dim TreeNode6 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode("Manage authority link data")
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmMenu))
         Me.treMenu = New System.Windows.Forms.TreeView
         Me.imlMenu = New System.Windows.Forms.ImageList(Me.components)
@@ -53,7 +55,11 @@ Partial Class FrmMenu
         TreeNode3.Text = "Search authority records"
         TreeNode4.Name = "mnuCategory"
         TreeNode4.Text = "Manage category"
-        Me.treMenu.Nodes.AddRange(New System.Windows.Forms.TreeNode() {TreeNode1, TreeNode2, TreeNode3, TreeNode4})
+        TreeNode5.Name = "mnuTag"
+        TreeNode5.Text = "Manage Authority Tag"
+        TreeNode6.Name = "mnuLinkTag"
+        TreeNode6.Text = "Manage authority link data"
+        Me.treMenu.Nodes.AddRange(New System.Windows.Forms.TreeNode() {TreeNode1, TreeNode2, TreeNode3, TreeNode4, TreeNode5, TreeNode6})
         Me.treMenu.SelectedImageIndex = 0
         Me.treMenu.ShowLines = False
         Me.treMenu.Size = New System.Drawing.Size(216, 433)
