@@ -54,6 +54,7 @@ Public Class FrmPTRefill
 
     Private Sub LoadHistory()
         dgvHistory.CurrentCell = Nothing
+        dgvHistory.ClearSelection()
         dgvHistory.Rows.Clear()
         Dim dt As DataTable = New PTDeposit(userid).PTfinTransacHistory()
         If dt Is Nothing Then Exit Sub
@@ -62,6 +63,10 @@ Public Class FrmPTRefill
                                 BelsaVik.Dates.DateTime.to_ShortDate(r("ftdate").ToString) & " " & BelsaVik.Dates.DateTime.to_LongTime(r("fttime").ToString),
                                 r("fttypename").ToString, Val(r("ftfundtransac").ToString).ToString("N2"), Val(r("ftcurrentamount").ToString).ToString("N2"),
                                 r("fininvoicecode").ToString, r("fname").ToString & " " & r("lname").ToString)
+        Next
+        ' The latest transaction, the one that may be cancelled, is the current row.
+        For Each row As DataGridViewRow In dgvHistory.Rows
+            If CLng(row.Cells("colftid").Value) = dgvHistory.Rows.Cast(Of DataGridViewRow).Max(Function(r) CLng(r.Cells("colftid").Value)) Then dgvHistory.CurrentCell = row.Cells("colDate")
         Next
     End Sub
 

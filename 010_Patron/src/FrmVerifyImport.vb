@@ -37,7 +37,7 @@ Public Class FrmVerifyImport
         pnlBackground.Controls.Add(dgvData)
         pnlBackground.Controls.Add(dgvMap)
         pnlBackground.Controls.Add(buttons)
-        ptGroup = PTGroup
+        Me.ptGroup = PTGroup
         tables = {"LIB_PTMEMBER", "LIB_PTUSER", {"LIB_PTEMPLOYEE", "LIB_PTSTUDENT", "LIB_PTEXTPERSON"}(CInt(PTGroup) - 1)}
         dtDBTableColumns = (New DbExecute).GetRows("select table_name, column_name from user_tab_columns where table_name in ('" & String.Join("','", tables) & "') order by table_name, column_name")
         Try

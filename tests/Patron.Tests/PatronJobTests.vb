@@ -205,11 +205,16 @@ Public Class PatronJobTests
 
     <Fact>
     Public Sub DepositsTopUpRefundAndCancelTheLatest()
-        db.Execute("update lib_ptuser set currentdeposit = 0 where userid = 1002")
+        Dim uid As String = Scalar("select nvl(max(userid),0)+1 from lib_ptuser")
+        db.Execute("insert into lib_ptuser (userid, memberid, barcode, pttypeid, locationid, userstatus, status, locked, priority, currentdeposit) values (:u, 1002, :b, 1, 1, 1, 1, 0, 0, 0)",
+                   New SQLParam(":u", uid), New SQLParam(":b", "M" & uid))
         ' No receipt: the question to print one would get the same answer as the confirmation.
         Patron.PtMod.printInvoicetype = 0
         Dim form = Session.OpenFromMenu(menu, "mnuDeposit")
-        Session.Find(Of TextBox)(form, "txtUserCode").Text = "P1002"
+        ' Room for the history rows (Mono's grid fails to move its current row when it shows none).
+        form.WindowState = FormWindowState.Normal
+        form.Size = New Drawing.Size(800, 600)
+        Session.Find(Of TextBox)(form, "txtUserCode").Text = "M" & uid
         Session.Raise(form, "txtUserCode_KeyDown", Nothing, New KeyEventArgs(Keys.Enter))
         Dim amount = Session.Find(Of TextBox)(form, "txtAmount")
         amount.Text = "500"
@@ -221,18 +226,128 @@ Public Class PatronJobTests
         amount.Text = "120"
         Session.Answering("No", Sub() Session.Raise(form, "btnSave_Click", Nothing, EventArgs.Empty))
         Session.Answering("Yes", Sub() Session.Raise(form, "btnSave_Click", Nothing, EventArgs.Empty))
-        Assert.Equal("380", Scalar("select currentdeposit from lib_ptuser where userid = 1002"))
+        Assert.Equal("380", Scalar("select currentdeposit from lib_ptuser where userid = :u", New SQLParam(":u", uid)))
         Assert.Equal("380.00", Session.Find(Of Label)(form, "lblCurrentDeposit").Text)
         Dim grid = Session.Find(Of DataGridView)(form, "dgvHistory")
-        Dim latest = Function() Enumerable.Range(0, grid.Rows.Count).OrderByDescending(Function(i) CLng(grid.Rows(i).Cells("colftid").Value)).First
-        grid.CurrentCell = grid.Rows(latest()).Cells("colDate")
+        ' The latest transaction is the current row.
         Session.Answering("Yes", Sub() Session.Raise(form, "tsbCancelInvoice_Click", Nothing, EventArgs.Empty))
-        Assert.Equal("500", Scalar("select currentdeposit from lib_ptuser where userid = 1002"))
-        Assert.Equal("-120", Scalar("select ftfundtransac from lib_ptfintransaction where userid = 1002 and fttypeid = 2 order by ftid desc"))
-        Assert.Equal("120", Scalar("select ftfundtransac from lib_ptfintransaction where userid = 1002 and fttypeid = 3 order by ftid desc"))
-        grid.CurrentCell = grid.Rows(latest()).Cells("colDate")
+        Assert.Equal("500", Scalar("select currentdeposit from lib_ptuser where userid = :u", New SQLParam(":u", uid)))
+        Assert.Equal("-120", Scalar("select ftfundtransac from lib_ptfintransaction where userid = :u and fttypeid = 2", New SQLParam(":u", uid)))
+        Assert.Equal("120", Scalar("select ftfundtransac from lib_ptfintransaction where userid = :u and fttypeid = 3", New SQLParam(":u", uid)))
         said = Session.Answering("OK", Sub() Session.Raise(form, "tsbCancelInvoice_Click", Nothing, EventArgs.Empty))
         Assert.Contains("ยกเลิกได้เฉพาะรายการล่าสุดที่ยังไม่ถูกยกเลิก", said)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ImportingAFileAddsItsGoodRowsAndListsTheOthers()
+        Dim tag As String = NewCode("")
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "students" & tag & ".csv")
+        IO.File.WriteAllLines(file, {"BARCODE,PASSWORD,FNAMETHAI,LNAMETHAI,PTTYPEID,STUDENTID,PROGRAMID,EXPIREDATE",
+                                     "I1" & tag & ",secret1,นำเข้า,หนึ่ง,1,671" & tag & ",11,25701231",
+                                     "I2" & tag & ",secret2,นำเข้า,สอง,5,672" & tag & ",21,",
+                                     "I3" & tag & ",secret3,นำเข้า,สาม,2,673" & tag & ",11,",
+                                     "I1" & tag & ",secret4,นำเข้า,ซ้ำ,1,674" & tag & ",11,",
+                                     "I5" & tag & ",secret5,นำเข้า,ห้า,1,675" & tag & ",11,2570-12-31"}, Text.Encoding.GetEncoding(874))
+        Dim form = Session.OpenFromMenu(menu, "mnuPTImport")
+        Dim group = Session.Find(Of ComboBox)(form, "cboPTGroup")
+        group.SelectedValue = "2"
+        Session.Raise(form, "cboPTGroup_SelectionChangeCommitted", group, EventArgs.Empty)
+        ' The check of the file is a dialog of its own: its OK is pressed once it shows the columns.
+        Dim verify As New Timer With {.Interval = 200}
+        AddHandler verify.Tick, Sub()
+                                    Dim dlg = Application.OpenForms.OfType(Of Patron.FrmVerifyImport).FirstOrDefault
+                                    If dlg IsNot Nothing Then dlg.Controls.Find("btnOk", True).OfType(Of Button).First.PerformClick()
+                                End Sub
+        verify.Start()
+        Session.Answering("OK", Sub() Session.Raise(form, "btnBrowse_Click", Nothing, EventArgs.Empty), file)
+        verify.Stop()
+        Assert.Equal(2, CType(Session.Find(Of DataGridView)(form, "dgvDataImport").DataSource, DataView).Count)
+        Session.Answering("OK", Sub() Session.Raise(form, "tsbImport_Click", Nothing, EventArgs.Empty))
+        Assert.Equal("2", Session.Find(Of TextBox)(form, "txtsuccessImport").Text)
+        Assert.Equal("3", Session.Find(Of TextBox)(form, "txtCancelBefImport").Text)
+        Assert.Equal("1", Scalar("select count(*) from lib_ptuser u join lib_ptstudent s on s.userid = u.userid join lib_ptmember m on m.memberid = u.memberid where u.barcode = :b and u.userstatus = 1 and u.expiredate = '25701231' and s.programid = 11 and m.lnamethai = 'หนึ่ง' and m.prefixid is not null",
+                                  New SQLParam(":b", "I1" & tag)))
+        Assert.Equal("0", Scalar("select count(*) from lib_ptuser where barcode in (:a, :b)", New SQLParam(":a", "I3" & tag), New SQLParam(":b", "I5" & tag)))
+        Assert.Equal("1", Scalar("select count(*) from lib_ptuserhistory h join lib_ptuser u on u.userid = h.userid where u.barcode = :b and h.ptactionid = 10", New SQLParam(":b", "I2" & tag)))
+        ' The rows left out are exported with their reasons.
+        Dim export As String = IO.Path.Combine(IO.Path.GetTempPath(), "rejected" & tag & ".xlsx")
+        Session.Answering("OK", Sub()
+                                    Session.Raise(form, "btnCancelBefImport_Click", Nothing, EventArgs.Empty)
+                                    Session.WaitFor(Function() IO.File.Exists(export) AndAlso Not form.UseWaitCursor AndAlso form.Cursor Is Cursors.Default)
+                                End Sub, export)
+        Dim rejected = Patron.FrmVerifyImport.ReadFile(export)
+        Assert.Equal(3, rejected.Rows.Count)
+        Assert.Equal("ประเภทสมาชิกไม่ถูกต้อง", rejected.Rows(0)("ERROR"))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TheCardScreenShowsTheDefaultCardThenAPatronsCard()
+        Dim form = Session.OpenFromMenu(menu, "mnuPTCard")
+        Dim viewer = Session.Find(Of Microsoft.Reporting.WinForms.ReportViewer)(form, "ReportViewer1")
+        Dim card = CType(viewer.LocalReport.DataSources("DataSet1").Value, DataTable)
+        Assert.Equal("[รหัสสมาชิก]", card.Rows(0)("MemberID"))
+        Assert.True(IO.File.Exists(viewer.LocalReport.ReportPath))
+        Session.Find(Of TextBox)(form, "txtSearch").Text = "P1001"
+        Session.Raise(form, "txtSearch_KeyDown", Nothing, New KeyEventArgs(Keys.Enter))
+        card = CType(viewer.LocalReport.DataSources("DataSet1").Value, DataTable)
+        Assert.Equal("P1001", card.Rows(0)("MemberID"))
+        Assert.Equal("นายสมชาย ใจดี", card.Rows(0)("MemberName"))
+        Assert.NotNull(card.Rows(0)("Barcode"))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ABatchOfCardsIsShownAndPrinted()
+        db.Execute("update lib_ptmember set picpath = 'default.jpg' where memberid in (1001, 1002)")
+        Dim form = Session.OpenFromMenu(menu, "mnuPTCardLot")
+        Session.Find(Of RadioButton)(form, "rbtPatronCode").Checked = True
+        Session.Find(Of TextBox)(form, "txtstart").Text = "P1001"
+        Session.Find(Of TextBox)(form, "txtend").Text = "P1002"
+        Session.Raise(form, "btnLoadPatroncode_Click", Nothing, EventArgs.Empty)
+        Dim grid = Session.Find(Of DataGridView)(form, "dgvPatron")
+        Assert.Equal(2, grid.Rows.Count)
+        Session.WaitFor(Function() grid.Rows(1).Cells("colimage").Value IsNot Nothing)
+        Session.Find(Of CheckBox)(form, "chkAll").Checked = True
+        Session.Raise(form, "tscviewlot_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(2, Session.Find(Of FlowLayoutPanel)(form, "FlowLayoutPanel1").Controls.OfType(Of PictureBox).Count)
+        Dim printed As Integer = IO.Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile) & "/PDF").Length
+        Session.Errors.Clear()
+        Dim said = Session.Answering("OK", Sub() Session.Raise(form, "tsbPrintCard_Click", Nothing, EventArgs.Empty))
+        Assert.Empty(said)
+        Session.WaitFor(Function() IO.Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile) & "/PDF").Length >= printed + 2)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AnOfficersPersonIsAddedForThePolicyScreens()
+        ' PolicyManagement's officer screen creates this form with the member id it has, empty for a new person.
+        Dim idCard As String = "11" & Date.Now.Ticks.ToString.Substring(7)
+        Dim member = CType(Activator.CreateInstance(GetType(Patron.FrmPTAddMember), New Object() {""}), BelsaVik.ItfPMember)
+        Dim form As Form = member.getForm("")
+        form.Show()
+        Application.DoEvents()
+        Assert.False(Session.Find(Of TabControl)(form, "tabUsers").Visible)
+        Session.Find(Of ComboBox)(form, "cboPrefix").SelectedIndex = 1
+        Session.Find(Of TextBox)(form, "txtFnameThai").Text = "เจ้าหน้าที่"
+        Session.Find(Of TextBox)(form, "txtLnameThai").Text = "ใหม่"
+        Session.Find(Of TextBox)(form, "txtIdenID").Text = idCard
+        Dim save As Reflection.MethodInfo = GetType(Patron.FrmPTMember).GetMethod("tsbSave_Click", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Session.Answering("OK", Sub() save.Invoke(form, {Nothing, EventArgs.Empty}))
+        Assert.NotEqual("", member.sMemberID)
+        Assert.Equal("เจ้าหน้าที่", Scalar("select fnamethai from lib_ptmember where memberid = :m", New SQLParam(":m", member.sMemberID)))
+        form.Close()
+        ' The same ID card number may not be given to another person.
+        Dim other = CType(Activator.CreateInstance(GetType(Patron.FrmPTAddMember), New Object() {""}), BelsaVik.ItfPMember)
+        form = other.getForm("")
+        form.Show()
+        Session.Find(Of ComboBox)(form, "cboPrefix").SelectedIndex = 0
+        Session.Find(Of TextBox)(form, "txtFnameThai").Text = "ซ้ำ"
+        Session.Find(Of TextBox)(form, "txtIdenID").Text = idCard
+        Dim said = Session.Answering("OK", Sub() save.Invoke(form, {Nothing, EventArgs.Empty}))
+        Assert.Contains(said, Function(m) m.StartsWith("เลขที่บัตรประชาชนซ้ำ"))
+        Assert.Equal("", other.sMemberID)
         form.Close()
     End Sub
 End Class
