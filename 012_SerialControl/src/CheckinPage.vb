@@ -303,12 +303,12 @@ Public Class CheckinPage
         ChkStatus = ""
         dtgCheck.EndEdit()
         For Each row As DataGridViewRow In dtgCheck.Rows
-            If CType(row.Cells("ColCid").Value, Boolean) = True Then
+            If CType(row.Cells("ColCID").Value, Boolean) = True Then
                 ChkList = ChkList & CStr(row.Cells("ColChk").Value) & ","
                 ChkIssue = ChkIssue & CStr(row.Cells("ColDisp").Value) & ","
                 ChkStatus = ChkStatus & CStr(row.Cells("ColStsID").Value) & ","
             End If
-            Select Case CStr(row.Cells("ColStsid").Value)
+            Select Case CStr(row.Cells("ColStsID").Value)
                 Case "28", "30", "31"
                     NoChk += 1
             End Select
@@ -405,7 +405,7 @@ Public Class CheckinPage
         Dim chk As String = ""
 
         For Each row As DataGridViewRow In dtgCheck.Rows
-            If CType(row.Cells("ColCid").Value, Boolean) = True Then
+            If CType(row.Cells("ColCID").Value, Boolean) = True Then
                 chk = chk & CStr(row.Cells("ColChk").Value) & ","
             End If
         Next
@@ -633,9 +633,9 @@ Public Class CheckinPage
     Private Sub Ckall_Click(sender As Object, e As EventArgs) Handles Ckall.Click
         For Each row As DataGridViewRow In dtgCheck.Rows
             If Ckall.Checked = True Then
-                row.Cells("ColCid").Value = True
+                row.Cells("ColCID").Value = True
             Else
-                row.Cells("ColCid").Value = False
+                row.Cells("ColCID").Value = False
             End If
         Next
     End Sub

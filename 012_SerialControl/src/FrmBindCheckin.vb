@@ -221,9 +221,9 @@ Public Class FrmBindCheckin
                     ExtSQL.OpenConn()
                     Comm = New OracleCommand(strSQL, ExtSQL.Conn)
                     Comm.Parameters.Add(New OracleParameter("bvdid", Bvdid))
-                    Comm.Parameters.Add(New OracleParameter("note", CStr(gridRow.Cells("colnote").Value)))
-                    Comm.Parameters.Add(New OracleParameter("holdingid", CStr(gridRow.Cells("colhid").Value)))
-                    Comm.Parameters.Add(New OracleParameter("bindid", CStr(gridRow.Cells("colbid").Value)))
+                    Comm.Parameters.Add(New OracleParameter("note", CStr(gridRow.Cells("Colnote").Value)))
+                    Comm.Parameters.Add(New OracleParameter("holdingid", CStr(gridRow.Cells("ColHid").Value)))
+                    Comm.Parameters.Add(New OracleParameter("bindid", CStr(gridRow.Cells("ColBid").Value)))
                     Comm.ExecuteNonQuery()
                     ExtSQL.CloseConn()
 
@@ -233,7 +233,7 @@ Public Class FrmBindCheckin
 
                     ExtSQL.OpenConn()
                     Comm = New OracleCommand(strSQL, ExtSQL.Conn)
-                    Comm.Parameters.Add(New OracleParameter("checkinid", CStr(gridRow.Cells("colckid").Value)))
+                    Comm.Parameters.Add(New OracleParameter("checkinid", CStr(gridRow.Cells("ColCkid").Value)))
                     Comm.ExecuteNonQuery()
                     ExtSQL.CloseConn()
 
@@ -244,7 +244,7 @@ Public Class FrmBindCheckin
                     strSQL &= "and checkstatus=48 and issuetype=26"
                     ExtSQL.OpenConn()
                     Comm = New OracleCommand(strSQL, ExtSQL.Conn)
-                    Comm.Parameters.Add(New OracleParameter("bindid", CStr(gridRow.Cells("colbid").Value)))
+                    Comm.Parameters.Add(New OracleParameter("bindid", CStr(gridRow.Cells("ColBid").Value)))
                     DR = Comm.ExecuteReader
                     While DR.Read 'onloan
                         strSQL = "select itemid from lib_srlcheckinitem where checkinid=:checkinid"

@@ -249,9 +249,9 @@ Public Class FrmBindData
                     ' compare correctly as text.
                     Comm.Parameters.Add(New OracleParameter("p_date", Format(dtpStr.Value, "yyyyMMdd")))
                     Comm.Parameters.Add(New OracleParameter("p_vid", vid))
-                    Comm.Parameters.Add(New OracleParameter("p_note", Convert.ToString(ls.Cells("colnote").Value)))
+                    Comm.Parameters.Add(New OracleParameter("p_note", Convert.ToString(ls.Cells("Colnote").Value)))
                     Comm.Parameters.Add(New OracleParameter("p_exp", genExpDate()))
-                    Comm.Parameters.Add(New OracleParameter("p_hid", Convert.ToString(ls.Cells("colhid").Value)))
+                    Comm.Parameters.Add(New OracleParameter("p_hid", Convert.ToString(ls.Cells("ColHid").Value)))
                     Comm.Parameters.Add(New OracleParameter("p_bid", Convert.ToString(ls.Cells("ColBid").Value)))
                     Comm.ExecuteNonQuery()
                     db.CloseConn()
@@ -264,7 +264,7 @@ Public Class FrmBindData
                     Comm = New OracleCommand(strSQL, db.conn)
                     Comm.BindByName = True
                     Comm.Parameters.Add(New OracleParameter("p_exp", genExpDate()))
-                    Comm.Parameters.Add(New OracleParameter("p_ckid", CStr(ls.Cells("colckid").Value)))
+                    Comm.Parameters.Add(New OracleParameter("p_ckid", CStr(ls.Cells("ColCkid").Value)))
                     Comm.ExecuteNonQuery()
                     db.CloseConn()
 

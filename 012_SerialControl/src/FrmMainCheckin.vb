@@ -54,7 +54,7 @@ Public Class FrmMainCheckin
 		Dim dr As DataRow
 		' New_Create has no holding yet, so the header shows only bib id, ISSN and title; other
 		' modes also show the holding location.
-		If mode = New_Create Then
+		If mode = New_Create OrElse _holdingid = "h########" OrElse _holdingid = "" Then
 
 			strSQL = "select a.bibid,a.title, a.bibstatusid, b.isbnissn from "
 			strSQL &= "(lib_bibinfo a left outer join lib_bibisbn b on a.bibid=b.bibid) "

@@ -160,7 +160,7 @@ Partial Public NotInheritable Class FrmMainClaim
         ' Continues numbering across pages. On page 3 with 20 rows per page, row index 0 shows 41.
         ' tscPage.Text must be numeric.
         i = (pageNo - 1) * CInt(tscPage.Text)
-        If Not Equals(DtgClaimlist.Rows(e.RowIndex).Cells("ColClaimList").Value, (i + e.RowIndex + 1).ToString("#,##0")) Then DtgClaimlist.Rows(e.RowIndex).Cells("ColClaimList").Value = (i + e.RowIndex + 1).ToString("#,##0")
+        If Not Equals(DtgClaimlist.Rows(e.RowIndex).Cells("ColClaimlist").Value, (i + e.RowIndex + 1).ToString("#,##0")) Then DtgClaimlist.Rows(e.RowIndex).Cells("ColClaimlist").Value = (i + e.RowIndex + 1).ToString("#,##0")
     End Sub
 
     Private Sub DtgvSetClaim_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles DtgvSetClaim.RowPrePaint

@@ -425,7 +425,7 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
         colName = dgvMainHold.Columns(e.ColumnIndex).Name
 
         Select Case colName
-            Case dgvMainHold.Columns("ColEditlist").Name
+            Case dgvMainHold.Columns("ColEditList").Name
                 Dim fEdit As New FrmMainCheckin
                 ' Opens the check-in editor for the clicked row's bib ID as a maximized MDI child.
                 fEdit.getForm(dgvMainHold.CurrentRow.Cells("ColBibIDlist").Value, "h########", SerialMode.Edit)
@@ -440,7 +440,7 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
         If e.RowIndex = -1 OrElse e.ColumnIndex = -1 Then Exit Sub
         Dim colDName As String = dgvMainHold.Columns(e.ColumnIndex).Name
         Select Case colDName
-            Case dgvMainHold.Columns("ColEditlist").Name
+            Case dgvMainHold.Columns("ColEditList").Name
                 Dim fEdit As New FrmMainCheckin
                 fEdit.getForm(dgvMainHold.CurrentRow.Cells("ColBibIDlist").Value, "h########", SerialMode.Edit)
                 fEdit.MdiParent = PublicVar.MainForm

@@ -202,7 +202,7 @@ Partial Public NotInheritable Class FrmMainJindxSearch
                             db.OpenConn()
                             Comm = New OracleCommand(strSQL, db.Conn)
                             Comm.Parameters.Add(New OracleParameter("holdingid", Convert.ToString(dgvMainIndex.CurrentRow.Cells("ColHoldlist").Value)))
-                            Comm.Parameters.Add(New OracleParameter("checkinid", Convert.ToString(dgvMainIndex.CurrentRow.Cells("colchkid").Value)))
+                            Comm.Parameters.Add(New OracleParameter("checkinid", Convert.ToString(dgvMainIndex.CurrentRow.Cells("ColChkid").Value)))
                             Comm.ExecuteNonQuery()
                             db.CloseConn()
                             strSQL = "update lib_srlcheckin set idxfinishstatus=45 "

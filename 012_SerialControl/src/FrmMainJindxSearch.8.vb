@@ -106,7 +106,7 @@ Partial Public NotInheritable Class FrmMainJindxSearch
                             strSQL &= "and substr(leader,6,1)<>'d' and a.locationid=b.locationid"
                             dbExe.OpenConn()
                             Comm = New OracleCommand(strSQL, dbExe.Conn)
-                            Comm.Parameters.Add(New OracleParameter("bibid", row.Cells("colallid").Value.ToString()))
+                            Comm.Parameters.Add(New OracleParameter("bibid", row.Cells("ColallId").Value.ToString()))
                             dr3 = Comm.ExecuteReader
                             While dr3.Read
                                 sHoldingID = dr3("holdingid").ToString
@@ -152,14 +152,14 @@ Partial Public NotInheritable Class FrmMainJindxSearch
                             strSQL &= "order by orderno, a.checkinid"
                             dbExe.OpenConn()
                             DA = New OracleDataAdapter(strSQL, dbExe.Conn)
-                            DA.SelectCommand.Parameters.Add(New OracleParameter("holdingid", row.Cells("colallid").Value.ToString()))
+                            DA.SelectCommand.Parameters.Add(New OracleParameter("holdingid", row.Cells("ColallId").Value.ToString()))
                             DA.Fill(DS, "Checkin")
                             dbExe.CloseConn()
 
                             ' dsVerify is replaced before the call, and its "SubFields" table is
                             ' read after it.
                             dsVerify = New DataSet
-                            Fc.SearchSubfields("008", row.Cells("colallid").Value.ToString(), SRLFunction.MarcType.Holding)
+                            Fc.SearchSubfields("008", row.Cells("ColallId").Value.ToString(), SRLFunction.MarcType.Holding)
                             dtsub = dsVerify.Tables("SubFields")
 
                             ' The 008 subfield table must hold at least one row, and its value
@@ -263,7 +263,7 @@ Partial Public NotInheritable Class FrmMainJindxSearch
                                     row.Cells("Colep").Value = True
                                     ' The leading "c" added at insert time is stripped to get the
                                     ' checkinid.
-                                    strIdx = row.Cells("colallid").Value.ToString.Substring(1)
+                                    strIdx = row.Cells("ColallId").Value.ToString.Substring(1)
                                     strSQL = "select title, a.jmarcid "
                                     strSQL &= "from lib_srljfilter a, lib_srljmarcindex b "
                                     strSQL &= "where a.jmarcid=b.jmarcid and checkinid=:checkinid "

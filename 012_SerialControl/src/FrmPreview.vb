@@ -480,7 +480,7 @@ Public Class FrmPreview
             preitm.En3 = CStr(.Cells("ColEn3").Value)
             preitm.En4 = CStr(.Cells("ColEn4").Value)
             preitm.En5 = CStr(.Cells("ColEn5").Value)
-            preitm.En6 = CStr(.Cells("Colen6").Value)
+            preitm.En6 = CStr(.Cells("ColEn6").Value)
             preitm.Ch1 = CStr(.Cells("ColCh1").Value)
             preitm.Ch2 = CStr(.Cells("ColCh2").Value)
             preitm.Ch3 = CStr(.Cells("ColCh3").Value)

@@ -175,7 +175,7 @@ Partial Public NotInheritable Class FrmSearchfromIssue
 
                             Db.OpenConn()
                             Comm = New OracleCommand(strSQL, Db.Conn)
-                            Comm.Parameters.Add("bibid", dr.Cells("colallid").Value.ToString)
+                            Comm.Parameters.Add("bibid", dr.Cells("ColallId").Value.ToString)
                             dr3 = Comm.ExecuteReader
 
                             Do While dr3.Read
@@ -218,14 +218,14 @@ Partial Public NotInheritable Class FrmSearchfromIssue
 
                             Db.OpenConn()
                             DA = New OracleDataAdapter(strSQL, Db.Conn)
-                            DA.SelectCommand.Parameters.Add("holdingid", dr.Cells("colallid").Value.ToString)
+                            DA.SelectCommand.Parameters.Add("holdingid", dr.Cells("ColallId").Value.ToString)
                             DA.Fill(DS, "Checkin")
 
                             Db.CloseConn()
 
                             SRLGlobalVar.dsVerify = New DataSet
 
-                            Fc.SearchSubfields("008", dr.Cells("colallid").Value.ToString, SRLFunction.MarcType.Holding)
+                            Fc.SearchSubfields("008", dr.Cells("ColallId").Value.ToString, SRLFunction.MarcType.Holding)
 
                             dtsub = SRLGlobalVar.dsVerify.Tables("SubFields")
 
@@ -325,7 +325,7 @@ Partial Public NotInheritable Class FrmSearchfromIssue
                                 dr.Cells("Colep").Value = TF
 
                                 ' This strips the one-letter "c" prefix to get the checkinid.
-                                Dim strcheckinid As String = dr.Cells("colallid").Value.ToString.Substring(1)
+                                Dim strcheckinid As String = dr.Cells("ColallId").Value.ToString.Substring(1)
 
                                 strSQL = "select title, a.jmarcid "
                                 strSQL &= "from lib_srljfilter a, lib_srljmarcindex b "

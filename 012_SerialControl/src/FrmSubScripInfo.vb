@@ -71,7 +71,7 @@ Public Class FrmSubScripInfo
                 cntName = getMessage("ต่ออายุ")
             End If
             ' The first column shows i + 1, so row numbers start at 1.
-            dgvInfo.Rows.Add(i + 1, tb.Rows(i)("vdname").ToString, tb.Rows(i)("memberno").ToString, cntName, tb.Rows(i)("invoiceno").ToString, to_ShortDate(tb.Rows(i)("dateentered").ToString), to_ShortDate(tb.Rows(i)("enddate").ToString))
+            dgvInfo.Rows.Add(i + 1, tb.Rows(i)("vdname").ToString, tb.Rows(i)("memberno").ToString, cntName, tb.Rows(i)("invoiceno").ToString, BelsaVik.Dates.DateTime.to_ShortDate(tb.Rows(i)("dateentered").ToString), BelsaVik.Dates.DateTime.to_ShortDate(tb.Rows(i)("enddate").ToString))
         Next
 
     End Sub

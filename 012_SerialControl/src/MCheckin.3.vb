@@ -47,13 +47,12 @@ Partial Public Class MCheckin
                     ' The filter quotes checkinid as text. If no row matches, SrcRow(0) throws and
                     ' the Catch ends the batch.
                     SrcRow = SrlDS.Tables("AllCheck").Select("checkinid='" & SelectedCheck(i) & "'")
-                    ' Only statuses 29, 46 and 48 reach the update. A row already at 29 passes too
-                    ' and is written again, so its prevstatusdate then starts with "29,". Issue
-                    ' types not listed below fall through the Select with no message and leave Chk
-                    ' unchanged.
-                    If SrcRow(0).Item("checkstatus").ToString = "29" _
-                        OrElse SrcRow(0).Item("checkstatus").ToString = "46" _
-                        OrElse SrcRow(0).Item("checkstatus").ToString = "48" Then
+                    ' Only outstanding issues (expected 28, late 30, claimed 31) reach the update;
+                    ' received, bound, cancelled or merged ones are refused. Issue types not listed
+                    ' below fall through the Select with no message and leave Chk unchanged.
+                    If SrcRow(0).Item("checkstatus").ToString = "28" _
+                        OrElse SrcRow(0).Item("checkstatus").ToString = "30" _
+                        OrElse SrcRow(0).Item("checkstatus").ToString = "31" Then
                         Select Case SrcRow(0).Item("issuetype").ToString
                             ' Every accepted type is set to status 29. Type 50 also gets the
                             ' bound-issue note and the member item updates below.

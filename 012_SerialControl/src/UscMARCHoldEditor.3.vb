@@ -115,7 +115,7 @@ Partial Public Class UscMARCHoldEditor
         Me.cmbLocation.DataSource = dt
         ' The default location from LibConfig is pre-selected only for a new record. An existing
         ' record keeps whatever selection is made later.
-        If _mode = SerialMode.Add Then cmbLocation.SelectedValue = LibConfig.LocationID
+        If _mode = SerialMode.Add Then cmbLocation.SelectedValue = CDec(LibConfig.LocationID)
     End Sub
 
     Private Sub loadFreq()
@@ -252,7 +252,7 @@ Partial Public Class UscMARCHoldEditor
                 lblMode.Text = getMessage("โหมด: เปิดดูระเบียน")
                 getBibStatus(_holdingID)
                 cmbLocation.Enabled = False
-                dgvHoldsWorkSheet.Columns("TagID").ReadOnly = True
+                dgvHoldsWorkSheet.Columns("tagid").ReadOnly = True
                 dgvHoldsWorkSheet.Columns("I1").ReadOnly = True
                 dgvHoldsWorkSheet.Columns("I2").ReadOnly = True
 

@@ -108,7 +108,7 @@ Partial Public Class UscMARCHoldEditor
                 End If
 
             Else
-                If CType(dr.Cells("Tagid").Value, String) = "LDR" Then
+                If CType(dr.Cells("tagid").Value, String) = "LDR" Then
                     ' The leader row always gets line number 0.
                     DS.Tables("tmpWorkSheet").Rows.Add(CType(dr.Cells(0).Value, String), CType(dr.Cells(1).Value, String), CType(dr.Cells(2).Value, String), CType(dr.Cells(3).Value, String), 0)
 

@@ -363,7 +363,7 @@ Partial Public Class UscMARCHoldEditor
     ' Repeat tag
     Private Sub RepeateTag(ByVal row As DataGridViewRow)
         ' A repeated tag gets line number row count + 1, not maxLine.
-        RepeateTag(row.Cells("tagid").Value.ToString, row.Cells("i1").Value.ToString, row.Cells("i2").Value.ToString, row.Cells("data").Value.ToString, CStr(dgvHoldsWorkSheet.Rows.Count + 1))
+        RepeateTag(row.Cells("tagid").Value.ToString, row.Cells("I1").Value.ToString, row.Cells("I2").Value.ToString, row.Cells("Data").Value.ToString, CStr(dgvHoldsWorkSheet.Rows.Count + 1))
     End Sub
 
     'แสดงหน้าต่างสำหรับแอดฟิลด์ข้อมูล
@@ -451,10 +451,10 @@ Partial Public Class UscMARCHoldEditor
                 ' Tags above 009 carry two indicator characters before their data, so they count
                 ' two more. Every field also adds one for its field terminator.
                 If CInt(row1.Cells("tagid").Value) > 9 Then
-                    uRecord = "  " & CStr(row1.Cells("data").Value)
+                    uRecord = "  " & CStr(row1.Cells("Data").Value)
                     lenght += Len(uRecord) + 1
                 Else
-                    uRecord = CStr(row1.Cells("data").Value)
+                    uRecord = CStr(row1.Cells("Data").Value)
                     lenght += Len(uRecord) + 1
                 End If
 

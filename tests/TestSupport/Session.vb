@@ -105,7 +105,8 @@ Public Module Session
         Try
             m.Invoke(form, New Object() {sender, e})
         Catch ex As Reflection.TargetInvocationException
-            Throw ex.InnerException
+            ' Rethrown with the handler's own stack, so a failure shows where it happened.
+            Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
         End Try
     End Sub
 End Module
