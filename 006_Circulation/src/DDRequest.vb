@@ -754,7 +754,7 @@ Public Class DDRequest
         Dim intMsgNo As Integer = 10
         Dim reqParams() As SQLParam = Nothing
         Dim reqidString As String = InParams(DDidLst, reqParams)
-        strSQL = "Select l.ddlocationname, g.ddreqgrpid ,g.DDREQGRPSUMCOST,c.checkoutdate, c.duedate ,u.barcode as usercode, fm.fnamethai , fm.lnamethai , "
+        strSQL = "Select l.ddlocationname, g.ddreqgrpid, g.ddreqgrpcode ,g.DDREQGRPSUMCOST,c.checkoutdate, c.duedate ,u.barcode as usercode, fm.fnamethai , fm.lnamethai , "
         strSQL &= " nvl(x.prefixabbnamethai,x.prefixabbnameeng) || nvl(um.fnamethai,um.fnameeng)  || ' ' || nvl(um.lnamethai,um.lnameeng)  as Patronname, "
         strSQL &= " i.barcode, b.title "
         strSQL &= "  From LIB_DDREQUESTGROUP g "

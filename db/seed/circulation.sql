@@ -115,6 +115,16 @@ insert into lib_ptmember (memberid, prefixid, fnamethai, lnamethai, fnameeng, ln
 insert into lib_ptmember (memberid, prefixid, fnamethai, lnamethai, fnameeng, lnameeng, email, mobile) values (1002, 1, 'สมหญิง', 'รักเรียน', 'Somying', 'Rakrian', 'somying@elverix.local', '0810000002');
 insert into lib_ptmember (memberid, prefixid, fnamethai, lnamethai, fnameeng, lnameeng, email, mobile) values (1003, 1, 'มานะ', 'หมดอายุ', 'Mana', 'Modayu', '', '0810000003');
 insert into lib_ptuser (userid, memberid, barcode, usercode, pttypeid, locationid, userstatus, locked, priority, startdate, expiredate, currentdeposit, ddlocationid)
-  select 1001, 1001, 'P1001', 'P1001', 1, 1, 1, 0, 0, '25600101', '25991231', 0, 0 from dual
+  select 1001, 1001, 'P1001', 'P1001', 1, 1, 1, 0, 0, '25600101', '25991231', 0, 1 from dual
   union all select 1002, 1002, 'P1002', 'P1002', 1, 1, 1, 0, 0, '25600101', '25991231', 0, 0 from dual
   union all select 1003, 1003, 'P1003', 'P1003', 1, 1, 1, 0, 0, '25600101', '25610101', 0, 0 from dual;
+
+-- Document delivery: students may have up to 5 items delivered, at 20 baht an item, to the central
+-- library's delivery point, served every day at 10:00 and 15:00 (day of week 0 = Sunday).
+insert into lib_ddpriority (ddlevelid, ddlevelname, ddlevelcolor) select 1, 'ปกติ', 'White' from dual where not exists (select 1 from lib_ddpriority where ddlevelid = 1);
+insert into lib_ddprivilege (pttypeid, ddlevelid, maxdelivery) select 1, 1, 5 from dual where not exists (select 1 from lib_ddprivilege where pttypeid = 1);
+insert into lib_ddcosttype (ddcosttypeid, ddcosttype, ddcosttyperate, ddcosttypeactive) select 1, 'ต่อรายการ', 20, 1 from dual where not exists (select 1 from lib_ddcosttype where ddcosttypeactive = 1);
+insert into lib_ddservicedate (ddlocationid, ddsdayofweek, ddstime)
+  select 1, d.n, t.t from (select 0 n from dual union all select 1 from dual union all select 2 from dual union all select 3 from dual
+  union all select 4 from dual union all select 5 from dual union all select 6 from dual) d, (select '100000' t from dual union all select '150000' from dual) t
+  where not exists (select 1 from lib_ddservicedate where ddlocationid = 1);

@@ -1,3 +1,5 @@
+-- The request id comes from the database: the program inserts requests without one.
+CREATE SEQUENCE lib_ddrequest_seq;
 CREATE TABLE lib_ddrequest (
     approver VARCHAR2(255),
     cirid NUMBER,
@@ -8,7 +10,7 @@ CREATE TABLE lib_ddrequest (
     ddlocationid NUMBER,
     ddreqdate VARCHAR2(30),
     ddreqgrpid NUMBER,
-    ddreqid NUMBER,
+    ddreqid NUMBER DEFAULT (NEXT VALUE FOR lib_ddrequest_seq),
     ddreqnote CLOB,
     ddreqstatus NUMBER,
     ddreqtime VARCHAR2(30),

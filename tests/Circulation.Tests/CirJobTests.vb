@@ -368,4 +368,64 @@ Public Class CirJobTests
         Assert.Equal("2550", Scalar("select sum(paymoney) from lib_cirtransac where cirid = :c and invoiceid is not null", New SQLParam(":c", cirid)))
         form.Close()
     End Sub
+
+    ''' <summary>Ask, while each modal dialog of type T that opens is handled (its Save pressed, say).</summary>
+    Private Shared Function AskWithDialog(Of T As Form)(handle As Action(Of T), answer As String, action As Action) As List(Of String)
+        Dim handled As New HashSet(Of Form)
+        Dim timer As New Timer With {.Interval = 150}
+        AddHandler timer.Tick, Sub()
+                                   For Each f In Application.OpenForms.OfType(Of T).ToList
+                                       If f.Visible AndAlso f.Modal AndAlso handled.Add(f) Then handle(f)
+                                   Next
+                               End Sub
+        timer.Start()
+        Try
+            Return Ask(answer, action)
+        Finally
+            timer.Stop()
+        End Try
+    End Function
+
+    ''' <summary>A delivery request of the patron for the item, made on the new-request screen.</summary>
+    Private Function RequestDelivery(patroncode As String, barcode As String, itemid As String) As String
+        Reset(itemid)
+        db.Execute("update lib_ddrequest set ddreqstatus = 4 where itemid = :itemid and ddreqstatus in (0, 1, 2, 5)", New SQLParam(":itemid", itemid))
+        Dim form = Session.OpenFromMenu(menu, "mnuNewDD")
+        AskWithDialog(Of Global.Circulation.FrmDDSelectTimesSendAdd)(Sub(f) Raise(f, "btnSave_Click", Nothing, EventArgs.Empty), "Yes",
+                                                                      Sub()
+                                                                          Enter(form, "txtPatroncode", patroncode)
+                                                                          Enter(form, "txtBarcode", barcode)
+                                                                      End Sub)
+        form.Close()
+        Return Scalar("select max(ddreqid) from lib_ddrequest where itemid = :itemid and ddreqstatus = 0", New SQLParam(":itemid", itemid))
+    End Function
+
+    <Fact>
+    Public Sub APatronAsksForAnItemToBeDelivered()
+        Dim ddreqid = RequestDelivery("P1001", "CIR0002", "6001-2")
+        Assert.NotEqual("", ddreqid)
+        Assert.Equal("27", Scalar("select itemstatusid from lib_item where itemid = '6001-2'"))
+        Assert.Equal("1", Scalar("select ddlocationid from lib_ddrequest where ddreqid = :id", New SQLParam(":id", ddreqid)))
+        Assert.NotEqual("", Scalar("select ddsenddate from lib_ddrequest where ddreqid = :id", New SQLParam(":id", ddreqid)))
+    End Sub
+
+    <Fact>
+    Public Sub DeliveryRequestsAreLentAndPutIntoARound()
+        Dim ddreqid = RequestDelivery("P1001", "CIR0002", "6001-2")
+        Dim form = Session.OpenFromMenu(menu, "mnuDDList")
+        Dim requests = Ctl(Of DataGridView)(form, "dgvDDList")
+        requests.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("colddid").Value) = ddreqid).Cells("colcheckreq").Value = True
+        Ask("Yes", Sub() Raise(form, "tsbCheckout_Click", Nothing, EventArgs.Empty))
+        Assert.Equal("2", Scalar("select ddreqstatus from lib_ddrequest where ddreqid = :id", New SQLParam(":id", ddreqid)))
+        Assert.Equal("1", Scalar("select count(*) from lib_circulation where itemid = '6001-2' and userid = 1001 and returndate is null"))
+        Dim lent = Ctl(Of DataGridView)(form, "dgvDDProcess")
+        lent.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("colddidsend").Value) = ddreqid).Cells("colCheckloc").Value = True
+        AskWithDialog(Of Global.Circulation.FrmDDSelectTimesSend)(Sub(f) Raise(f, "btnSave_Click", Nothing, EventArgs.Empty), "OK",
+                                                                   Sub() Raise(form, "tsbPrint_Click", Nothing, EventArgs.Empty))
+        Assert.Equal("5", Scalar("select ddreqstatus from lib_ddrequest where ddreqid = :id", New SQLParam(":id", ddreqid)))
+        Assert.NotEqual("", Scalar("select g.ddreqgrpcode from lib_ddrequest r join lib_ddrequestgroup g on r.ddreqgrpid = g.ddreqgrpid where r.ddreqid = :id", New SQLParam(":id", ddreqid)))
+        Assert.Contains(Ctl(Of DataGridView)(form, "dgvRound").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("colrddreqid").Value) = ddreqid)
+        Application.OpenForms.OfType(Of Global.Circulation.FrmCirDoc).Single.Close()
+        form.Close()
+    End Sub
 End Class
