@@ -134,7 +134,7 @@ namespace Oracle.ManagedDataAccess.Client
         }
 
         private static readonly Regex Call = new Regex(
-            @"\b(to_char|to_date|to_timestamp|to_number|to_clob|nlssort|listagg|dbms_lob\s*\.\s*substr|regexp_like|next_day|instr|regexp_substr|regexp_replace|trunc)\s*\(|\b(systimestamp|sysdate)\b", I);
+            @"\b(to_char|to_date|to_timestamp|to_number|to_clob|nlssort|listagg|dbms_lob\s*\.\s*substr|regexp_like|next_day|instr|substr|regexp_substr|regexp_replace|trunc)\s*\(|\b(systimestamp|sysdate)\b", I);
 
         /// <summary>Rewrites the Oracle function calls, inner calls first, and date + n.</summary>
         private static string Functions(string s)
@@ -163,6 +163,8 @@ namespace Oracle.ManagedDataAccess.Client
                         case "to_number": case "nlssort": call = name + "(" + a[0] + ")"; break;
                         case "to_clob": call = "(" + a[0] + ")"; break;
                         case "dbms_lob.substr": call = "substr(" + a[0] + ", " + (a.Count > 2 ? a[2] : "1") + ", " + a[1] + ")"; break;
+                        // Oracle reads a start position of 0 as 1; MariaDB returns nothing for it.
+                        case "substr": call = "substr(" + a[0] + ", " + (a[1].Trim() == "0" ? "1" : a[1]) + (a.Count > 2 ? ", " + a[2] : "") + ")"; break;
                         case "regexp_like": call = "(" + a[0] + " regexp " + a[1] + ")"; break;
                         case "next_day": call = "next_day(" + Pad(a, 2) + ")"; break;
                         case "trunc": call = dateArg ? "ora_trunc_date(" + Pad(a, 2) + ")" : "truncate(" + a[0] + ", " + (a.Count > 1 ? a[1] : "0") + ")"; break;
