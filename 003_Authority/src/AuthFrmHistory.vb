@@ -33,8 +33,8 @@ Public Class AuthFrmHistory
         Dim i As Integer
         dgvBibHistory.Rows.Clear()
         For i = 0 To dt.Rows.Count - 1
-            sdate = to_ShortDate(dt.Rows(i)("dateact").ToString())
-            stime = to_LongTime(dt.Rows(i)("timeact").ToString())
+            sdate = BelsaVik.Dates.DateTime.to_ShortDate(dt.Rows(i)("dateact").ToString())
+            stime = BelsaVik.Dates.DateTime.to_LongTime(dt.Rows(i)("timeact").ToString())
             ' The "1" or "0" flag and the note stored here are what the icon click reads back. An
             ' empty note gets the blank image and opens no dialog.
             If dt.Rows(i)("hisnote").ToString() <> "" Then

@@ -231,9 +231,9 @@ Public Class FcGenerateAuthRec
         Dim Result2 As String = ""
         strSQL = "select authid "
         strSQL &= " from lib_authmain"
-        ' The match ignores spaces and Chr(30). When several records match, the lowest authid is
+        ' The match ignores case, spaces and Chr(30). When several records match, the lowest authid is
         ' reused.
-        strSQL &= " where authtag = '" & SqlText(auth_tag) & "' and replace(replace(authviewcatalog,chr(30),''),' ','') ='" & view_catalog.ToLower.Replace(Chr(30), "").Replace("'", "''").Replace(" ", "").ToString & "'"
+        strSQL &= " where authtag = '" & SqlText(auth_tag) & "' and lower(replace(replace(authviewcatalog,chr(30),''),' ','')) ='" & view_catalog.ToLower.Replace(Chr(30), "").Replace("'", "''").Replace(" ", "").ToString & "'"
         strSQL &= " order by authid asc"
         Dim nn As New BelsaVik.Database.DbExecute
         dt = nn.GetRows(strSQL)

@@ -1570,6 +1570,7 @@ Partial Class FrmWorksheet
         Me.dgvWorkSheet.EditMode = System.Windows.Forms.DataGridViewEditMode.EditOnEnter
         Me.dgvWorkSheet.Location = New System.Drawing.Point(0, 0)
         Me.dgvWorkSheet.MultiSelect = False
+        Me.dgvWorkSheet.ContextMenuStrip = Me.myContextMenuStrip
         Me.dgvWorkSheet.Name = "dgvWorkSheet"
         DataGridViewCellStyle17.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle17.Font = New System.Drawing.Font("Tahoma", 9.75!)
