@@ -89,7 +89,7 @@ Partial Class FrmPTMember
         Me.pnlMember.Controls.Add(Me.pnlPhoto)
         Me.pnlMember.Dock = System.Windows.Forms.DockStyle.Top
         Me.pnlMember.Name = "pnlMember"
-        Me.pnlMember.Size = New System.Drawing.Size(900, 280)
+        Me.pnlMember.Size = New System.Drawing.Size(900, 240)
         '
         'pnlPhoto
         '
@@ -143,7 +143,7 @@ Partial Class FrmPTMember
                                  "เพศ", "วันเกิด", "อีเมล", "โทรศัพท์มือถือ", "โทรศัพท์ที่ทำงาน", "โทรศัพท์บ้าน",
                                  "ที่อยู่", "จังหวัด", "ที่อยู่ติดต่อ", "จังหวัด (ติดต่อ)"}
         For r As Integer = 0 To 7
-            Me.tlpMember.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 30.0!))
+            Me.tlpMember.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 26.0!))
             For c As Integer = 0 To 3
                 Dim ctl As System.Windows.Forms.Control = fields(r, c)
                 ctl.Name = names(r, c)
@@ -157,7 +157,7 @@ Partial Class FrmPTMember
                 Me.tlpMember.Controls.Add(ctl, c, r)
             Next
         Next
-        Me.tlpMember.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 30.0!))
+        Me.tlpMember.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 26.0!))
         Me.lblPostcode.Name = "lblPostcode"
         Me.lblPostcode.Text = "รหัสไปรษณีย์"
         Me.lblPostcode.Dock = System.Windows.Forms.DockStyle.Fill
@@ -202,7 +202,7 @@ Partial Class FrmPTMember
         'FrmPTMember
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(1000, 720)
+        Me.ClientSize = New System.Drawing.Size(1270, 700)
         Me.Name = "FrmPTMember"
         Me.Text = "ข้อมูลสมาชิก"
         Me.pnlBackground.ResumeLayout(False)

@@ -57,7 +57,8 @@ Partial Public Class UCUser
         gbxSelfcheck.Visible = useselfcheck
         If userid <> "" Then
             CurrentUser()
-            FlowLayoutPanel1.Visible = False
+            rbtnewnotlock.Visible = False
+            rbtnewlock.Visible = False
             cbostatus.Enabled = False
         Else
             cboLocation.SelectedValue = CDec(Val(Library.LibConfig.LocationID))
@@ -70,17 +71,8 @@ Partial Public Class UCUser
             If newPTTypeID <> "" Then cboPTType.SelectedValue = CDec(newPTTypeID)
             rbtNotSpfExpiredate.Checked = True
             rbtnewnotlock.Checked = True
-            lblLock.Text = MessageLanguage.getMessage(Me.GetType(), "ไม่ล็อก")
-            btnLock.Enabled = False
-        End If
-        tsbSaveUser.Enabled = (mode <> OpenMode.View)
-    End Sub
-
-    Private Sub tsbSaveUser_Click(sender As Object, e As EventArgs) Handles tsbSaveUser.Click
-        If memberid = "" Then
-            MessageBox.Show(MessageLanguage.getMessage(Me.GetType(), "โปรดบันทึกข้อมูลสมาชิกก่อน"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-        ElseIf SaveUserCheck() Then
-            MessageBox.Show(MessageLanguage.getMessage(Me.GetType(), "บันทึกข้อมูลสำเร็จ"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            lblLock.Visible = False
+            btnLock.Visible = False
         End If
     End Sub
 
@@ -165,8 +157,10 @@ Partial Public Class UCUser
             End If
             If rbtnewlock.Checked Then ptu.SaveLock(If(lockcause, ""))
             mode = OpenMode.Edit
-            FlowLayoutPanel1.Visible = False
-            btnLock.Enabled = True
+            rbtnewnotlock.Visible = False
+            rbtnewlock.Visible = False
+            lblLock.Visible = True
+            btnLock.Visible = True
         End If
         CurrentUser()
         Return True
