@@ -175,9 +175,10 @@ Public NotInheritable Class FrmDash
     End Sub
 
     Private Sub dgvDash_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles dgvDash.RowPrePaint
-        ' Numbers are rewritten from the row position on every paint, so they stay 1-based and in
-        ' order whichever rows loadDash added.
-        dgvDash.Rows(e.RowIndex).Cells("ColNo").Value = e.RowIndex + 1
+        ' Numbers follow the row position on every paint, so they stay 1-based and in order
+        ' whichever rows loadDash added; a cell is set only when it differs (Mono repaints a grid
+        ' without end when a cell is set during its paint).
+        If Not Equals(dgvDash.Rows(e.RowIndex).Cells("ColNo").Value, e.RowIndex + 1) Then dgvDash.Rows(e.RowIndex).Cells("ColNo").Value = e.RowIndex + 1
     End Sub
 
     Private Sub tsbRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbRefresh.Click

@@ -620,8 +620,9 @@ Public NotInheritable Class FrmImpOffline
     End Sub
 
     Private Sub dgvOffline_RowPrePaint(sender As Object, e As DataGridViewRowPrePaintEventArgs) Handles dgvOffline.RowPrePaint
-        ' Numbers are rewritten on each paint so they follow the displayed order.
-        dgvOffline.Rows(e.RowIndex).Cells("ColNo").Value = (e.RowIndex + 1).ToString("#,##0")
+        ' Numbers follow the displayed order on each paint; a cell is set only when it differs
+        ' (Mono repaints a grid without end when a cell is set during its paint).
+        If Not Equals(dgvOffline.Rows(e.RowIndex).Cells("ColNo").Value, (e.RowIndex + 1).ToString("#,##0")) Then dgvOffline.Rows(e.RowIndex).Cells("ColNo").Value = (e.RowIndex + 1).ToString("#,##0")
     End Sub
 
     Private Sub tsbImport_Click(sender As Object, e As EventArgs) Handles tsbImport.Click

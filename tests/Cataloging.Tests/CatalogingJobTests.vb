@@ -241,4 +241,23 @@ Public Class CatalogingJobTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub C10_OfflineFileIsImportedIntoTheCatalogue()
+        Dim title As String = "นำเข้า " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim offline As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Cataloging.FrmMenu).Assembly.Location), "Cataloging", "Offline")
+        IO.Directory.CreateDirectory(offline)
+        Dim file As String = IO.Path.Combine(offline, "b9" & Guid.NewGuid.ToString("N").Substring(0, 7) & ".mrc")
+        ' As the offline worksheet writes it: the title, then the record
+        IO.File.WriteAllLines(file, {title, MarcRecord.Build("00000nam a2200000 a 4500", "001" & IO.Path.GetFileNameWithoutExtension(file), "008670101s2567    th            000 0 tha d", "24510$a" & title, "100  $aสมชาย ใจดี")})
+        Dim f = Session.OpenFromMenu(menu, "nodeImpOffline")
+        Dim row = Session.Find(Of DataGridView)(f, "dgvOffline").Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColFile").Value) = file)
+        row.Cells("ColChk").Value = True
+        Session.Answering("OK", Sub() Session.Raise(f, "tsbImport_Click", Nothing, EventArgs.Empty))
+        Assert.Equal("นำเข้าเรียบร้อย", CStr(row.Cells("ColResult").Value))
+        Assert.True(IO.File.Exists(IO.Path.ChangeExtension(file, ".old")))
+        IO.File.Delete(IO.Path.ChangeExtension(file, ".old"))
+        Assert.Equal("1", Scalar("select count(*) from lib_bibinfo where title like :t", New SQLParam(":t", title & "%")))
+        f.Close()
+    End Sub
+
 End Class
