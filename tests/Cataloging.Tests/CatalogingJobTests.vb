@@ -260,4 +260,50 @@ Public Class CatalogingJobTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub C11_ItemsFromABarcodeFileChangeStatusTogether()
+        Dim bibid As String = NewRecord("กลุ่ม " & Guid.NewGuid.ToString("N").Substring(0, 6))
+        Dim barcodes = {"G1" & bibid, "G2" & bibid}
+        For Each b In barcodes
+            db.Execute("insert into lib_item (itemid, barcode, bibid, itemstatusid, collectionid) values (:i, :c, :b, 1, 1)", New SQLParam(":i", "g" & b), New SQLParam(":c", b), New SQLParam(":b", bibid))
+        Next
+        Dim file As String = IO.Path.GetTempFileName() & ".txt"
+        IO.File.WriteAllLines(file, barcodes)
+        ' The screen the menu node shows as a dialog
+        Dim f As New Cataloging.FrmItemGroup
+        f.Show()
+        Session.Answering("OK", Sub() Session.Raise(f, "tsbImport_Click", Nothing, EventArgs.Empty), file)
+        Assert.Equal(2, Session.Find(Of DataGridView)(f, "dgvItem").Rows.Count)
+        Session.Find(Of CheckBox)(f, "chkStatus").Checked = True
+        Session.Find(Of ComboBox)(f, "cmbItemStatus").SelectedValue = 2D
+        Session.Answering("Yes", Sub() Session.Raise(f, "btnStart_Click", Nothing, EventArgs.Empty))
+        For Each b In barcodes
+            Assert.Equal("2", Scalar("select itemstatusid from lib_item where barcode=:c", New SQLParam(":c", b)))
+            Assert.Equal("1", Scalar("select count(*) from lib_itemstatuschange where itemid=:i and oldstatus=1 and newstatus=2", New SQLParam(":i", "g" & b)))
+        Next
+        f.Close()
+        IO.File.Delete(file)
+    End Sub
+
+    ''' <summary>An item screen as the item list opens it, filled with a barcode and call number and saved.</summary>
+    Private Shared Function SaveItem(ByVal bibid As String, ByVal barcode As String, ByVal callno As String) As List(Of String)
+        Dim f As New Cataloging.FrmItem(bibid, "", BelsaVik.OpenMode.Insert)
+        f.Show()
+        Session.Find(Of TextBox)(f, "txtBarcode").Text = barcode
+        Session.Find(Of ComboBox)(f, "cmbCallNo").Text = callno
+        Dim asked = Session.Answering("OK", Sub() Session.Raise(f, "btnSuccess_Click", Nothing, EventArgs.Empty))
+        f.Close()
+        Return asked
+    End Function
+
+    <Fact>
+    Public Sub C12_ItemIsAddedAndADuplicateBarcodeRefused()
+        Dim bibid As String = NewRecord("ตัวเล่ม " & Guid.NewGuid.ToString("N").Substring(0, 6))
+        Dim barcode As String = "I" & bibid
+        SaveItem(bibid, barcode, "QA76.73 .V5 2010")
+        Assert.Equal("QA76.73 .V5 2010", Scalar("select callno from lib_item where bibid=:b and barcode=:c and controlstatus=1", New SQLParam(":b", bibid), New SQLParam(":c", barcode)))
+        Assert.Contains(SaveItem(bibid, barcode, "QA76.73 .V5 2010 ฉ.2"), Function(m) m.Contains("รหัสบาร์โค้ดซ้ำ"))
+        Assert.Equal("1", Scalar("select count(*) from lib_item where barcode=:c", New SQLParam(":c", barcode)))
+    End Sub
+
 End Class
