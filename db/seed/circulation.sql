@@ -111,8 +111,8 @@ insert into lib_item (itemid, barcode, bibid, callno, itemclassid, collectionid,
   union all select '6003-1', 'CIR0005', '6003', 'Z665 J66', 1, 1, 1, 1, 1, 1, 900, 1, 0, 0 from dual
   union all select '6003-2', 'CIR0006', '6003', 'Z665 J66', 1, 1, 1, 2, 2, 1, 900, 2, 0, 0 from dual;
 
-insert into lib_ptmember (memberid, prefixid, fnamethai, lnamethai, fnameeng, lnameeng, email, mobile) values (1001, 1, 'สมชาย', 'ใจดี', 'Somchai', 'Jaidee', 'somchai@elverix.local', '0810000001');
-insert into lib_ptmember (memberid, prefixid, fnamethai, lnamethai, fnameeng, lnameeng, email, mobile) values (1002, 1, 'สมหญิง', 'รักเรียน', 'Somying', 'Rakrian', 'somying@elverix.local', '0810000002');
+insert into lib_ptmember (memberid, prefixid, fnamethai, lnamethai, fnameeng, lnameeng, email, mobile) values (1001, 1, 'สมชาย', 'ใจดี', 'Somchai', 'Jaidee', 'somchai@elverix.test', '0810000001');
+insert into lib_ptmember (memberid, prefixid, fnamethai, lnamethai, fnameeng, lnameeng, email, mobile) values (1002, 1, 'สมหญิง', 'รักเรียน', 'Somying', 'Rakrian', 'somying@elverix.test', '0810000002');
 insert into lib_ptmember (memberid, prefixid, fnamethai, lnamethai, fnameeng, lnameeng, email, mobile) values (1003, 1, 'มานะ', 'หมดอายุ', 'Mana', 'Modayu', '', '0810000003');
 insert into lib_ptuser (userid, memberid, barcode, usercode, pttypeid, locationid, userstatus, locked, priority, startdate, expiredate, currentdeposit, ddlocationid)
   select 1001, 1001, 'P1001', 'P1001', 1, 1, 1, 0, 0, '25600101', '25991231', 0, 1 from dual

@@ -369,13 +369,15 @@ Public Class CirJobTests
         form.Close()
     End Sub
 
-    ''' <summary>Ask, while each modal dialog of type T that opens is handled (its Save pressed, say).</summary>
+    ''' <summary>Ask, while each modal dialog of type T that opens is handled once it has loaded (its Save pressed, say).</summary>
     Private Shared Function AskWithDialog(Of T As Form)(handle As Action(Of T), answer As String, action As Action) As List(Of String)
-        Dim handled As New HashSet(Of Form)
+        Dim seen As New Dictionary(Of Form, Integer)
         Dim timer As New Timer With {.Interval = 150}
         AddHandler timer.Tick, Sub()
                                    For Each f In Application.OpenForms.OfType(Of T).ToList
-                                       If f.Visible AndAlso f.Modal AndAlso handled.Add(f) Then handle(f)
+                                       If Not (f.Visible AndAlso f.Modal) Then Continue For
+                                       seen(f) = If(seen.ContainsKey(f), seen(f), 0) + 1
+                                       If seen(f) = 3 Then handle(f)
                                    Next
                                End Sub
         timer.Start()
@@ -426,6 +428,59 @@ Public Class CirJobTests
         Assert.NotEqual("", Scalar("select g.ddreqgrpcode from lib_ddrequest r join lib_ddrequestgroup g on r.ddreqgrpid = g.ddreqgrpid where r.ddreqid = :id", New SQLParam(":id", ddreqid)))
         Assert.Contains(Ctl(Of DataGridView)(form, "dgvRound").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("colrddreqid").Value) = ddreqid)
         Application.OpenForms.OfType(Of Global.Circulation.FrmCirDoc).Single.Close()
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub OverduePatronsAreWarnedByLetterAndMail()
+        Lend("6001-1", "1001", 12, -5)
+        Dim form = Session.OpenFromMenu(menu, "mnuCirWarnOverdue")
+        Ctl(Of TextBox)(form, "txtDays").Text = "3"
+        Ctl(Of TextBox)(form, "txtPatroncode").Text = "P1001"
+        Raise(form, "btnSearch_Click", Nothing, EventArgs.Empty)
+        Dim grid = Ctl(Of DataGridView)(form, "dgvOverdue")
+        Assert.Contains(grid.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("colBarcode").Value) = "CIR0001" AndAlso CInt(r.Cells("colDays").Value) = 5)
+        Raise(form, "tsbPrint_Click", Nothing, EventArgs.Empty)
+        Application.OpenForms.OfType(Of Global.Circulation.FrmCirDoc).Single.Close()
+        Assert.Contains(Ask("OK", Sub() Raise(form, "tsbSendmail_Click", Nothing, EventArgs.Empty)), Function(m) m.Contains("สำเร็จ 1"))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PatronsWithLostItemsAreWarned()
+        Dim cirid = Lend("6002-1", "1001", 30, -20)
+        db.Execute("insert into lib_cirinformlost (lostid, cirid, informdate, informtime) values (lib_cirinformlost_seq.nextval, :c, :d, '100000')", New SQLParam(":c", cirid), New SQLParam(":d", Day(-2)))
+        Dim form = Session.OpenFromMenu(menu, "mnuCirWarnLostItem")
+        Ctl(Of TextBox)(form, "txtDays").Text = "1"
+        Ctl(Of TextBox)(form, "txtPatroncode").Text = "P1001"
+        Raise(form, "btnSearch_Click", Nothing, EventArgs.Empty)
+        Assert.Contains(Ctl(Of DataGridView)(form, "dgvLost").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("colBarcode").Value) = "CIR0003")
+        Raise(form, "tsbPrint_Click", Nothing, EventArgs.Empty)
+        Application.OpenForms.OfType(Of Global.Circulation.FrmCirDoc).Single.Close()
+        Assert.Contains(Ask("OK", Sub() Raise(form, "tsbSendmail_Click", Nothing, EventArgs.Empty)), Function(m) m.Contains("สำเร็จ 1"))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PatronsWithUnpaidFinesAreWarned()
+        Lend("6001-2", "1001", 10, -3)
+        Dim ret = Session.OpenFromMenu(menu, "mnuCheckIN")
+        Ask("OK", Sub() Enter(ret, "txtbarcode", "CIR0002"))
+        ret.Close()
+        Dim form = Session.OpenFromMenu(menu, "mnuCirWarnRFine")
+        Ctl(Of RadioButton)(form, "rbtViewAll").Checked = True
+        Dim grid = Ctl(Of DataGridView)(form, "dgvrfine")
+        For Each r As DataGridViewRow In grid.Rows
+            r.Cells("colrfineCheck").Value = (CStr(r.Cells("colPatronid").Value) = "1001")
+        Next
+        Ask("Yes", Sub() Raise(form, "tsbPrint_Click", Nothing, EventArgs.Empty))
+        Application.OpenForms.OfType(Of Global.Circulation.FrmCirDoc).Single.Close()
+        For Each r As DataGridViewRow In grid.Rows
+            r.Cells("colrfineCheck").Value = (CStr(r.Cells("colPatronid").Value) = "1001")
+        Next
+        Dim asked = AskWithDialog(Of Global.Circulation.FrmCirSendmail)(Sub(f) Raise(f, "btnSend_Click", Nothing, EventArgs.Empty), "Yes",
+                                                                         Sub() Raise(form, "tsbSendmail_Click", Nothing, EventArgs.Empty))
+        Assert.DoesNotContain(asked, Function(m) m.Contains("ไม่สำเร็จ"))
         form.Close()
     End Sub
 End Class
