@@ -1,4 +1,4 @@
 CREATE TABLE lib_acqrecstatus (
-    acqrecstatus NUMBER,
+    acqrecstatus VARCHAR2(255),
     acqrecstatusid NUMBER
 );
