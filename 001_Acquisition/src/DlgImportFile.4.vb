@@ -263,7 +263,7 @@ Partial Public Class DlgImportFile
                     .COVERPRICE = CDec(resourceRow.Cells("ColCoverPrice").Value)
                     .NETPRICE = CDec(resourceRow.Cells("ColNetPrice").Value)
                     .BUDGETID = resourceRow.Cells("ColBudgetID").Value.ToString.Replace("'", "''")
-                    .UNIT = resourceRow.Cells("ColUNIT").Value.ToString.Replace("'", "''")
+                    .UNIT = resourceRow.Cells("ColUnit").Value.ToString.Replace("'", "''")
                     .PRIOID = 1
                     .CLOSEDATE = ServerdateNow
                     .CLOSETIME = ServertimeNow

@@ -523,7 +523,8 @@ Public Class DlgSelectBudget2
     Private Sub dgvBudget_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles dgvBudget.RowPrePaint
         ' The number column is rewritten on every paint, so it follows the current row order after
         ' sorting or filtering.
-        dgvBudget.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
+        ' Only when it differs: under Mono a new value repaints the row and raises this again.
+        If CStr(dgvBudget.Rows(e.RowIndex).Cells(1).Value) <> CStr(e.RowIndex + 1) Then dgvBudget.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
     End Sub
 
     Private Sub dgvBudget_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvBudget.Click

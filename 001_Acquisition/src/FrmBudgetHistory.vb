@@ -174,7 +174,8 @@ Public Class FrmBudgetHistory
     Private Sub dgvBudget_RowPrePaint(sender As Object, e As DataGridViewRowPrePaintEventArgs) Handles dgvBudget.RowPrePaint
         ' Row numbers come from the display index at paint time, so they stay in sequence after
         ' any reorder.
-        dgvBudget.Rows(e.RowIndex).Cells(0).Value = e.RowIndex + 1
+        ' Only when it differs: under Mono a new value repaints the row and raises this again.
+        If CStr(dgvBudget.Rows(e.RowIndex).Cells(0).Value) <> CStr(e.RowIndex + 1) Then dgvBudget.Rows(e.RowIndex).Cells(0).Value = e.RowIndex + 1
     End Sub
     ''' <summary>
     ''' Prints the table from the last search, not the grid. Before any search, the table is empty.

@@ -405,7 +405,8 @@ Public Class FrmContactVendor
     End Sub
 
     Private Sub dgvSuggestion_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles dgvSuggestion.RowPrePaint
-        dgvSuggestion.Rows(e.RowIndex).Cells(0).Value = (e.RowIndex + 1)
+        ' Only when it differs: under Mono a new value repaints the row and raises this again.
+        If CStr(dgvSuggestion.Rows(e.RowIndex).Cells(0).Value) <> CStr(e.RowIndex + 1) Then dgvSuggestion.Rows(e.RowIndex).Cells(0).Value = e.RowIndex + 1
     End Sub
 
     Private Sub Select_VendorList()
@@ -488,7 +489,8 @@ Public Class FrmContactVendor
     End Sub
 
     Private Sub dgvVendor_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles dgvVendor.RowPrePaint
-        dgvVendor.Rows(e.RowIndex).Cells(1).Value = (e.RowIndex + 1)
+        ' Only when it differs: under Mono a new value repaints the row and raises this again.
+        If CStr(dgvVendor.Rows(e.RowIndex).Cells(1).Value) <> CStr(e.RowIndex + 1) Then dgvVendor.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
     End Sub
 
     Private Sub txtSearch_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSearch.KeyDown

@@ -499,7 +499,8 @@ Public Class FrmCreateComplimentDoc
 
 #Region "DataGrid Event"
     Private Sub dgvSuggestion_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles dgvSuggestion.RowPrePaint
-        dgvSuggestion.Rows(e.RowIndex).Cells(1).Value = (e.RowIndex + 1)
+        ' Only when it differs: under Mono a new value repaints the row and raises this again.
+        If CStr(dgvSuggestion.Rows(e.RowIndex).Cells(1).Value) <> CStr(e.RowIndex + 1) Then dgvSuggestion.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
     End Sub
 
 #Region "CheckBox"

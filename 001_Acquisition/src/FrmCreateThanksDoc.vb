@@ -595,7 +595,8 @@ Public Class FrmCreateThanksDoc
     End Sub
 
     Private Sub dgvSuggestion_RowPrePaint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles dgvSuggestion.RowPrePaint
-        Me.dgvSuggestion.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
+        ' Only when it differs: under Mono a new value repaints the row and raises this again.
+        If CStr(Me.dgvSuggestion.Rows(e.RowIndex).Cells(1).Value) <> CStr(e.RowIndex + 1) Then Me.dgvSuggestion.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
     End Sub
     Private Sub dgvSuggestion_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSuggestion.CellContentClick
         Try

@@ -79,7 +79,9 @@ Public NotInheritable Class FrmDash
     End Sub
 
     Private Sub dgvDash_RowPrePaint(ByVal sender As Object, ByVal e As DataGridViewRowPrePaintEventArgs) Handles dgvDash.RowPrePaint
-        dgvDash.Rows(e.RowIndex).Cells("ColNo").Value = e.RowIndex + 1
+        ' Set only when it differs: a new value repaints the row, which would raise this again.
+        Dim cell = dgvDash.Rows(e.RowIndex).Cells("ColNo")
+        If CStr(cell.Value) <> CStr(e.RowIndex + 1) Then cell.Value = e.RowIndex + 1
     End Sub
 
     Private Sub tsbRefresh_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbRefresh.Click

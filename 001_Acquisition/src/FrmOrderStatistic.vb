@@ -59,7 +59,7 @@ Public Class FrmOrderStatistic
                 cmbSearchBudget.DataSource = dt
                 cmbSearchBudget.DisplayMember = dt.Columns("UNITNAMETHAI").ToString
                 cmbSearchBudget.ValueMember = dt.Columns("upid").ToString
-                cmbSearchBudget.SelectedValue = "9999"
+                SelectValue(cmbSearchBudget, "9999")
             Else
                 dr = dt.NewRow()
                 dr("upid") = "9999"
@@ -68,7 +68,7 @@ Public Class FrmOrderStatistic
                 cmbSearchBudget.DataSource = dt
                 cmbSearchBudget.DisplayMember = dt.Columns("UNITNAMETHAI").ToString
                 cmbSearchBudget.ValueMember = dt.Columns("upid").ToString
-                cmbSearchBudget.SelectedValue = "9999"
+                SelectValue(cmbSearchBudget, "9999")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 1, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -126,7 +126,7 @@ Public Class FrmOrderStatistic
                 cmblocation.DataSource = dt
                 cmblocation.DisplayMember = dt.Columns("LOCATIONNAME").ToString
                 cmblocation.ValueMember = dt.Columns("LOCATIONID").ToString
-                cmblocation.SelectedValue = LibConfig.LocationID
+                SelectValue(cmblocation, LibConfig.LocationID)
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 3, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -150,7 +150,7 @@ Public Class FrmOrderStatistic
                 cmbVendor.DataSource = dt
                 cmbVendor.DisplayMember = dt.Columns("VDNAME").ToString
                 cmbVendor.ValueMember = dt.Columns("VDID").ToString
-                cmbVendor.SelectedValue = "9999"
+                SelectValue(cmbVendor, "9999")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 4, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)

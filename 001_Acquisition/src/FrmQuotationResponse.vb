@@ -258,10 +258,10 @@ Public Class FrmQuotationResponse
                     alist = New ArrayList
                     Dim quantityBIB As Integer = 0
                     Dim searchLocation As String = ""
-                    Dim sexp As String = "acqbibid = " & dgvQuotationResource.Rows(i).Cells("Colacqbibid").Value.ToString & ""
+                    Dim sexp As String = "acqbibid = " & dgvQuotationResource.Rows(i).Cells("ColACQBIBID").Value.ToString & ""
                     Dim rows As DataRow() = rDt.Select(sexp)
-                    acqbibid = dgvQuotationResource.Rows(i).Cells("Colacqbibid").Value.ToString
-                    dt = objQuotation.QueryBIBnITEMQuotationResponse(_QTID, dgvQuotationResource.Rows(i).Cells("Colacqbibid").Value.ToString, _VDID)
+                    acqbibid = dgvQuotationResource.Rows(i).Cells("ColACQBIBID").Value.ToString
+                    dt = objQuotation.QueryBIBnITEMQuotationResponse(_QTID, dgvQuotationResource.Rows(i).Cells("ColACQBIBID").Value.ToString, _VDID)
                     If dt.Rows.Count > 0 Then
                         quantityBIB = CInt(dt.Rows(0)("quantity").ToString)
                         For k As Integer = 0 To (dt.Rows.Count - 1)

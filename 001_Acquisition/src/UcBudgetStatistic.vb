@@ -66,7 +66,7 @@ Public Class UcBudgetStatistic
                 cmblocation.DataSource = dt
                 cmblocation.DisplayMember = dt.Columns("LOCATIONNAME").ToString
                 cmblocation.ValueMember = dt.Columns("LOCATIONID").ToString
-                cmblocation.SelectedValue = LibConfig.LocationID
+                SelectValue(cmblocation, LibConfig.LocationID)
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 2, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)

@@ -163,12 +163,12 @@ Public Class UcCompare
             ' Every box is cleared first, so the test below always reads False and a click always
             ' leaves only the clicked row checked.
             For I As Integer = 0 To dgvCompareResource.RowCount - 1
-                dgvCompareResource.Rows(I).Cells("Colcheck").Value = False
+                dgvCompareResource.Rows(I).Cells("ColCheck").Value = False
             Next
-            If CBool(dgvCompareResource.CurrentRow.Cells("Colcheck").Value) = True Then
-                dgvCompareResource.CurrentRow.Cells("Colcheck").Value = False
+            If CBool(dgvCompareResource.CurrentRow.Cells("ColCheck").Value) = True Then
+                dgvCompareResource.CurrentRow.Cells("ColCheck").Value = False
             Else
-                dgvCompareResource.CurrentRow.Cells("Colcheck").Value = True
+                dgvCompareResource.CurrentRow.Cells("ColCheck").Value = True
             End If
         End If
     End Sub
@@ -190,7 +190,7 @@ Public Class UcCompare
             Dim sum As Integer = 0
             Try
                 For Each dgvR As DataGridViewRow In dgvCompareResource.Rows
-                    If CBool(dgvR.Cells("Colcheck").Value) = True Then
+                    If CBool(dgvR.Cells("ColCheck").Value) = True Then
                         Dim CompareDT As New DataTable
                         AcqitemList = New ArrayList
                         Dim RelistID As String = ""
@@ -349,7 +349,7 @@ Public Class UcCompare
         Dim quid As String = dgvCompareResourceDetail.CurrentRow.Cells("Colqtid").Value.ToString
         ' Passes the needed quantity of the selected title. The list is reloaded only when the
         ' dialog returns OK.
-        Dim FrmSub As New FrmResponseEdit(Supname, quid, dgvCompareResourceDetail.CurrentRow.Cells("Colvdid").Value.ToString, dgvCompareResourceDetail.CurrentRow.Cells("colacqbibid2").Value.ToString, CInt(dgvCompareResource.CurrentRow.Cells("ColQTY").Value.ToString))
+        Dim FrmSub As New FrmResponseEdit(Supname, quid, dgvCompareResourceDetail.CurrentRow.Cells("Colvdid").Value.ToString, dgvCompareResourceDetail.CurrentRow.Cells("Colacqbibid2").Value.ToString, CInt(dgvCompareResource.CurrentRow.Cells("ColQTY").Value.ToString))
 
         If FrmSub.ShowDialog = Windows.Forms.DialogResult.OK Then
             Load_CompareResource()

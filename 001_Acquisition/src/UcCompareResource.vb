@@ -170,12 +170,12 @@ Public Class UcCompareResource
     Private Sub dgvCompareResource_Click(sender As Object, e As EventArgs) Handles dgvCompareResource.Click
         If dgvCompareResource.RowCount > 0 Then
             For i As Integer = 0 To dgvCompareResource.RowCount - 1
-                dgvCompareResource.Rows(i).Cells("Colcheck").Value = False
+                dgvCompareResource.Rows(i).Cells("ColCheck").Value = False
             Next
-            If CBool(dgvCompareResource.CurrentRow.Cells("Colcheck").Value) Then
-                dgvCompareResource.CurrentRow.Cells("Colcheck").Value = False
+            If CBool(dgvCompareResource.CurrentRow.Cells("ColCheck").Value) Then
+                dgvCompareResource.CurrentRow.Cells("ColCheck").Value = False
             Else
-                dgvCompareResource.CurrentRow.Cells("Colcheck").Value = True
+                dgvCompareResource.CurrentRow.Cells("ColCheck").Value = True
             End If
         End If
     End Sub
@@ -205,7 +205,7 @@ Public Class UcCompareResource
                                    MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
                     Try
                         For Each row As DataGridViewRow In dgvCompareResource.Rows
-                            If CBool(row.Cells("Colcheck").Value) Then
+                            If CBool(row.Cells("ColCheck").Value) Then
                                 Dim dtItem As New DataTable
                                 itemList = New ArrayList
                                 Dim strItemID As String = ""

@@ -57,7 +57,7 @@ Public Class UcExamineStatistic
             cmbPatron.DataSource = dt
             cmbPatron.DisplayMember = dt.Columns("NAME").ToString
             cmbPatron.ValueMember = dt.Columns("MEMBERID").ToString
-            cmbPatron.SelectedValue = "9999"
+            SelectValue(cmbPatron, "9999")
 
         Catch ex As Exception
             ' The third number marks the failing step: 1 for loading members, 2 for the query, 3

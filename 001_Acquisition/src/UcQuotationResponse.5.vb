@@ -31,12 +31,12 @@ Partial Public Class UcQuotationResponse
                     dsResponse = New ArrayList
                     Dim intQuantityR As Integer = 0
                     Dim strExpr As String = ""
-                    strExpr = "acqbibid = " & dgvQuotationResource.Rows(i).Cells("Colacqbibid").Value.ToString & ""
+                    strExpr = "acqbibid = " & dgvQuotationResource.Rows(i).Cells("ColACQBIBID").Value.ToString & ""
                     Dim ffRow() As DataRow = rDT.Select(strExpr)
-                    strAcqBibID = dgvQuotationResource.Rows(i).Cells("Colacqbibid").Value.ToString
+                    strAcqBibID = dgvQuotationResource.Rows(i).Cells("ColACQBIBID").Value.ToString
 
 
-                    dt = objQuotation.QueryBIBnITEMQuotationResponse(_QTID, dgvQuotationResource.Rows(i).Cells("Colacqbibid").Value.ToString, _VDID)
+                    dt = objQuotation.QueryBIBnITEMQuotationResponse(_QTID, dgvQuotationResource.Rows(i).Cells("ColACQBIBID").Value.ToString, _VDID)
                     If dt.Rows.Count > 0 Then
                         intQuantityR = CInt(dt.Rows(0)("quantity").ToString)
                         For k As Integer = 0 To dt.Rows.Count - 1
@@ -175,12 +175,12 @@ Partial Public Class UcQuotationResponse
                     dsResponse = New ArrayList
                     Dim intQuantityR As Integer = 0
                     Dim strExpr As String = ""
-                    strExpr = "acqbibid = " & dgvQuotationResource.Rows(i).Cells("Colacqbibid").Value.ToString & ""
+                    strExpr = "acqbibid = " & dgvQuotationResource.Rows(i).Cells("ColACQBIBID").Value.ToString & ""
                     Dim ffRow() As DataRow = rDT.Select(strExpr)
-                    strAcqBibID = dgvQuotationResource.Rows(i).Cells("Colacqbibid").Value.ToString
+                    strAcqBibID = dgvQuotationResource.Rows(i).Cells("ColACQBIBID").Value.ToString
 
 
-                    dt = objQuotation.QueryBIBnITEMQuotationResponse(_QTID, dgvQuotationResource.Rows(i).Cells("Colacqbibid").Value.ToString, _VDID)
+                    dt = objQuotation.QueryBIBnITEMQuotationResponse(_QTID, dgvQuotationResource.Rows(i).Cells("ColACQBIBID").Value.ToString, _VDID)
                     If dt.Rows.Count > 0 Then
                         intQuantityR = CInt(dt.Rows(0)("quantity").ToString)
                         For k As Integer = 0 To dt.Rows.Count - 1

@@ -38,7 +38,7 @@ Public Class UcVendorStatistic
                 cmblocation.DataSource = dt
                 cmblocation.DisplayMember = dt.Columns("LOCATIONNAME").ToString
                 cmblocation.ValueMember = dt.Columns("LOCATIONID").ToString
-                cmblocation.SelectedValue = BelsaVik.Library.LibConfig.LocationID
+                SelectValue(cmblocation, BelsaVik.Library.LibConfig.LocationID)
             End If
         Catch ex As Exception
             ' The code "06.formId.1.1" marks a failure in Load_location; QueryStatistic uses 2.1.

@@ -153,9 +153,9 @@ Partial Public Class frmFastAcqNew
             End If
 
             If InStr(ListColumn, "/ONum/") > 0 Then
-                dgvProcurement.Columns("ColONum").Visible = True
+                dgvProcurement.Columns("ColOnum").Visible = True
             Else
-                dgvProcurement.Columns("ColONum").Visible = False
+                dgvProcurement.Columns("ColOnum").Visible = False
             End If
 
             If InStr(ListColumn, "/OEvi/") > 0 Then
@@ -437,14 +437,14 @@ Partial Public Class frmFastAcqNew
                     ' Only the fields named in DUPCHECKFIELD feed the key and the catalogue
                     ' search. Unlisted fields are blanked so they cannot cause a match.
                     If InStr(DupCheckField, "/Title/") > 0 Then
-                        .TITLE = row.Cells("ColTITLE").Value.ToString()
+                        .TITLE = row.Cells("ColTitle").Value.ToString()
 
                     Else
                         .TITLE = ""
                     End If
 
                     If InStr(DupCheckField, "/Author/") > 0 Then
-                        .AUTHOR = row.Cells("ColAUTHOR").Value.ToString()
+                        .AUTHOR = row.Cells("ColAuthor").Value.ToString()
                     Else
                         .AUTHOR = ""
                     End If
