@@ -252,7 +252,7 @@ Partial Public Class ACQ_RECORD
                             rec.budgetid,
                             bud.budgetname AS budgetname,
                             rec.unitid,
-                            nvl(UNITNAME, UNITCODE) AS unitname,
+                            nvl(unit.UNITNAME, unit.UNITCODE) AS unitname,
                             rec.note,
                             rec.createofficer,
                             ( nvl(pfo.prefixabbnamethai, pfo.prefixabbnameeng)

@@ -10,7 +10,8 @@ Public Class MenuSmoke
     <Fact>
     Public Sub OpensAll()
         Dim fails As New List(Of String)
-        For Each n In Nodes
+        Dim only = Environment.GetEnvironmentVariable("ACQ_NODES")
+        For Each n In Nodes.Where(Function(x) String.IsNullOrEmpty(only) OrElse only.Split(","c).Contains(x(0).ToString))
             IO.File.AppendAllText("/tmp/acqd/smoke.progress", n(0).ToString & vbLf)
             Try
                 Opens(n(0).ToString)
