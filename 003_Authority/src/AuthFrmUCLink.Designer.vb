@@ -785,7 +785,6 @@ Partial Class AuthFrmUCLink
         Me.DataGridViewImageColumn1.ReadOnly = True
         Me.DataGridViewImageColumn1.Width = 20
         'DataGridViewLinkColumn1
-        Me.DataGridViewLinkColumn1.ActiveLinkColor = System.Drawing.Color.SteelBlue
         Me.DataGridViewLinkColumn1.HeaderText = ""
         Me.DataGridViewLinkColumn1.Name = "DataGridViewLinkColumn1"
         Me.DataGridViewLinkColumn1.ReadOnly = True
@@ -811,7 +810,6 @@ Partial Class AuthFrmUCLink
         Me.DataGridViewImageColumn4.ReadOnly = True
         Me.DataGridViewImageColumn4.Width = 20
         'DataGridViewLinkColumn2
-        Me.DataGridViewLinkColumn2.ActiveLinkColor = System.Drawing.Color.SteelBlue
         Me.DataGridViewLinkColumn2.HeaderText = ""
         Me.DataGridViewLinkColumn2.Name = "DataGridViewLinkColumn2"
         Me.DataGridViewLinkColumn2.ReadOnly = True

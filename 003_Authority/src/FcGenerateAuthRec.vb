@@ -146,7 +146,7 @@ Public Class FcGenerateAuthRec
 
         ' Values follow the column list in order, so auth_type is written to TYPEID and Status_id
         ' to SEEID.
-        strSQL = "insert into LIB_AUTHMAIN(AUTHID, AUTHVIEWOPAC, AUTHVIEWCATALOG, AUTHVIEWINDEX, AUTHLANG, SEESTATUS, SEEID, TYPEID, LEADER, AUTHTAG, AUTHSTATUS)"
+        strSQL = "insert into LIB_AUTHMAIN(AUTHID, AUTHVIEWOPAC, AUTHVIEWCATALOG, AUTHVIEWINDEX, AUTHLANG, SEESTATUS, SEEID, TYPEID, LEADER, AUTHTAG, AUTHSTATUS, AUTHINDC1, AUTHINDC2)"
         strSQL &= " values ('" & SqlText(authority_id) & "', "
         strSQL &= " '" & View.Replace("'", "''").ToString & "', "
         strSQL &= " '" & ViewCatalog.Replace("'", "''").ToString & "', "
@@ -157,7 +157,7 @@ Public Class FcGenerateAuthRec
         strSQL &= " '" & SqlText(auth_type) & "', "
         strSQL &= " '" & SqlText(leader) & "', "
         strSQL &= " '" & SqlText(auth_tag) & "', "
-        strSQL &= " '" & SqlText(auth_status) & "')"
+        strSQL &= " '" & SqlText(auth_status) & "', '" & SqlText(indc1) & "', '" & SqlText(indc2) & "')"
         Dim nn As New BelsaVik.Database.DbExecute
         nn.Execute(strSQL)
 

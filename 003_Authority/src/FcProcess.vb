@@ -8,7 +8,7 @@ Public Class FcProcess
     '=============== 130462 ให้ระบบบันทึกว่าใครเป็นคน merge เข้าไป ===============
     Public Sub FillMergeHistory(ByVal main_id As String, ByVal merge_id As String, ByVal user As String)
         Dim err As Boolean = False
-        Dim date_save As String = Format(Now, "yyyMMddhhmmss")
+        Dim date_save As String = Format(Now, "yyyMMddHHmmss")
 
         strSQL = "insert into LIB_AUTHMERGEHISTORY(authid, mergeid, date_time, useracc)"
         strSQL &= " values(:AuthID, :MergeID, :DateSave, :UserAcc)"
@@ -49,7 +49,7 @@ Public Class FcProcess
     ''' <param name="auth_action_id">รหัสการกระทำ</param>
     Public Function HoldAuthHistory(ByVal auth_id As String, ByVal officer As String, ByVal auth_action_id As String) As String
 
-        Dim date_save As String = Format(Now, "yyyMMddhhmmss")
+        Dim date_save As String = Format(Now, "yyyMMddHHmmss")
         ' The first 8 characters are the date and the rest is the time, so the format must produce
         ' a four-digit year.
         Dim date_act As String = date_save.Substring(0, 8).ToString
@@ -101,7 +101,7 @@ Public Class FcProcess
     ''' ไม่ต้อง Return HisID
     ''' </summary>
     Public Sub FillAuthHistory(ByVal auth_id As String, ByVal officer As String, ByVal auth_action_id As String)
-        Dim date_save As String = Format(Now, "yyyMMddhhmmss")
+        Dim date_save As String = Format(Now, "yyyMMddHHmmss")
         Dim date_act As String = date_save.Substring(0, 8).ToString
         Dim time_act As String = date_save.Substring(8).ToString
         ' AUTHHISID and HISCOMPLETE are not supplied here. Their values are left to the database.
@@ -126,7 +126,7 @@ Public Class FcProcess
     ''' <param name="his_id">main history id</param>
     Public Sub FillGlobalUpdateHistory(ByVal auth_id As String, ByVal data_before As String, ByVal data_after As String, ByVal list_auth As String,
                                        ByVal list_bib As String, ByVal list_article As String, ByVal officer As String, ByVal all_gb_st As Integer, ByVal his_id As String)
-        Dim date_save As String = Format(Now, "yyyMMddhhmmss")
+        Dim date_save As String = Format(Now, "yyyMMddHHmmss")
         Dim date_act As String = date_save.Substring(0, 8).ToString
         Dim time_act As String = date_save.Substring(8).ToString
         ' GBCOMPLETEST gets all_gb_st as text. AUTHHISID ties this row to the main history entry.

@@ -339,7 +339,7 @@ Partial Public Class FrmWorksheet
 
             Case "new"
                 'Generate findID and insert a new record to library database.
-                Dim findID As String = FCgAR.Generate_Authority(AuthorityTypeID, AuthorityTag, AuthorityIndc1, AuthorityIndc2, AuthorityMainContent, "0", tstLeader.Text, Authority_008, False, "2")
+                Dim findID As String = FCgAR.Generate_Authority(AuthorityTypeID, AuthorityTag, NewAuthINDC1, NewAuthINDC2, AuthorityMainContent, "0", tstLeader.Text, Authority_008, False, "2")
                 AuthorityID = findID
                 AuthorityStatus = "2"
 
