@@ -950,7 +950,7 @@ Public Class FrmCardLot
         Me.ReportViewer1.LocalReport.ReportPath = My.Application.Info.DirectoryPath & "\PolicyManagement\" & "CardTemplate.rdlc"
         Me.ReportViewer1.LocalReport.DataSources.Clear()
         Me.ReportViewer1.LocalReport.DataSources.Add(New ReportDataSource("DataSet1", dtcard))
-        Me.ReportViewer1.Refresh()
+        Me.ReportViewer1.RefreshReport()
     End Sub
     ''' <summary>
     ''' A new LocalReport and Reporting object are made per card, so n selected members give n

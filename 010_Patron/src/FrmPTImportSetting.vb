@@ -3,7 +3,7 @@ Imports BelsaVik.Database
 ''' <summary>
 ''' The values an imported patron gets for fields its file lacks (FrmVerifyImport): the library
 ''' location, the name prefix and an expiry date, kept for the officer (ptimport settings); a new
-''' card also starts today, active, unlocked.
+''' card also starts today, active, unlocked, with the file server's default photo.
 ''' </summary>
 Public Class FrmPTImportSetting
     Inherits BelsaVik._inheritForm
@@ -44,7 +44,7 @@ Public Class FrmPTImportSetting
             {"LOCATIONID", GetSetting("belsavik3_0", "ptimport", "LOCATIONID", BelsaVik.Library.LibConfig.LocationID)},
             {"PREFIXID", GetSetting("belsavik3_0", "ptimport", "PREFIXID", "1")},
             {"STARTDATE", BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True)},
-            {"USERSTATUS", "1"}, {"STATUS", "1"}, {"LOCKED", "0"}, {"PRIORITY", "0"},
+            {"USERSTATUS", "1"}, {"STATUS", "1"}, {"LOCKED", "0"}, {"PRIORITY", "0"}, {"PICPATH", "default.jpg"},
             {"EMPSTATUS", "1"}, {"STUDENTSTATUS", "1"}, {"EXTSTATUS", "1"}}
         Dim expire As String = GetSetting("belsavik3_0", "ptimport", "EXPIREDATE", "")
         If expire <> "" Then d.Add("EXPIREDATE", expire)

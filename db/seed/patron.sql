@@ -5,6 +5,8 @@
 -- on (CirPartDeposit), so the deposit screen is in the menu. Rows other parts also seed are
 -- guarded; prefix 1 comes from start.sql.
 update lib_parameter set value = 'TRUE' where `key` = 'CirPartDeposit';
+-- Patrons without a photo have the file server's default one, as new patrons get (the card screens know its name).
+update lib_ptmember set picpath = 'default.jpg' where picpath is null;
 -- A card's web login (UCUser): 1 e-mail and password, 2 code and password, 3 LDAP, 4 AD; the length
 -- of the number after the year in a generated patron code.
 insert ignore into lib_parameter (`key`, value) values ('OPACLoginType', '1');
