@@ -67,6 +67,8 @@ Public Class FrmDCSetting
     Private Sub dgvElement_SelectionChanged(sender As Object, e As System.EventArgs) Handles dgvElement.SelectionChanged
         ' Binding dgvElement in loadElement can raise this event, which sets _elementid and loads
         ' the first element's fields before any insert or edit reads it.
+        ' Mono raises SelectionChanged while it rebinds the grid, before there is a current row.
+        If dgvElement.CurrentRow Is Nothing Then Exit Sub
         _elementid = dgvElement.CurrentRow.Cells(ColEID.Name).Value
         getMarcField(_elementid)
     End Sub

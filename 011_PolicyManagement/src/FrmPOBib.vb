@@ -432,6 +432,8 @@ Public Class FrmPOBib
     ''' Each change of tag row reloads both child grids for that tag.
     ''' </summary>
     Private Sub dgvTag_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvTag.SelectionChanged
+        ' Mono raises SelectionChanged while it rebinds the grid, before there is a current row.
+        If dgvTag.CurrentRow Is Nothing Then Exit Sub
         tagid = dgvTag.CurrentRow.Cells("ColTID").Value.ToString
 
         Call loadBibSubfield(tagid)

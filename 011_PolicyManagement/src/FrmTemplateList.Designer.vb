@@ -235,7 +235,7 @@ Partial Class FrmTemplateList
         Me.lvwTemplate.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.colName, Me.colOwner, Me.colShared, Me.colDate, Me.colTime, Me.colDefault, Me.colLocPrefix, Me.colOwnerID, Me.colID, Me.colLeader})
         Me.lvwTemplate.ContextMenuStrip = Me.cmsTemplate
         resources.ApplyResources(Me.lvwTemplate, "lvwTemplate")
-        Me.lvwTemplate.Groups.AddRange(New System.Windows.Forms.ListViewGroup() {CType(resources.GetObject("lvwTemplate.Groups"), System.Windows.Forms.ListViewGroup), CType(resources.GetObject("lvwTemplate.Groups1"), System.Windows.Forms.ListViewGroup)})
+        Me.lvwTemplate.Groups.AddRange(New System.Windows.Forms.ListViewGroup() {New System.Windows.Forms.ListViewGroup("grpOwn", "My templates"), New System.Windows.Forms.ListViewGroup("grpOther", "Other officers' templates")})
         Me.lvwTemplate.HideSelection = False
         Me.lvwTemplate.LargeImageList = Me.imgl
         Me.lvwTemplate.MultiSelect = False
