@@ -21,7 +21,9 @@ Public Class UscBookCover
         If Not IsNumeric(bibid) Then Exit Sub
 
         _bibno = CInt(bibid)
-        wbsCover.Url = Nothing
+        ' The thumbnail is cleared first (Mono's WebBrowser throws on a Nothing Url, where Windows
+        ' shows about:blank).
+        wbsCover.Navigate("about:blank")
         ' The addresses are read again on every call, so a changed setting takes effect.
         getUrlPath()
         Dim urlfile = dwnUrl + "/" & _bibno & "/" & _bibno & "-fc-t.gif"

@@ -720,7 +720,7 @@ insert into lib_itemclass (itemclassid, itemclassname, maxcirnum, selfcirflag, h
 insert into lib_itemclass (itemclassid, itemclassname, maxcirnum, selfcirflag, holdflag, borlibflag, ddstatus) values (2, 'หนังสืออ้างอิง', 0, 0, '0', '0', 0);
 insert into lib_collection (collectionid, collectioncode, collectioninitial, collectionname, maxid) values ('1', 'GEN', 'G', 'ทั่วไป', 0);
 insert into lib_collection (collectionid, collectioncode, collectioninitial, collectionname, maxid) values ('2', 'REF', 'R', 'อ้างอิง', 0);
-insert into lib_fileurl (groupname, url, download) values ('Book Cover', 'ftp://127.0.0.1/BookCover', 'http://127.0.0.1/BookCover');
+insert into lib_fileurl (groupname, url, download) values ('Book Cover', 'ftp://127.0.0.1/BookCover', 'http://127.0.0.1/BookCover/images');
 insert into lib_parameter (`key`, value) values ('localidtag', '001');
 insert into lib_parameter (`key`, value) values ('orgcode', 'CL');
 insert into lib_parameter (`key`, value) values ('isParallelSite', 'FALSE');

@@ -306,4 +306,34 @@ Public Class CatalogingJobTests
         Assert.Equal("1", Scalar("select count(*) from lib_item where barcode=:c", New SQLParam(":c", barcode)))
     End Sub
 
+    <Fact>
+    Public Sub C13_CoverIsUploadedShownAndDeleted()
+        Dim bibid As String = NewRecord("ปก " & Guid.NewGuid.ToString("N").Substring(0, 6))
+        Dim bibno As Integer = CInt(bibid.Substring(1))
+        ' The MARC editor's thumbnail, then the cover manager its button opens
+        Dim thumbnail As New Cataloging.BookCover.UscBookCover
+        thumbnail.Nevigate(bibid)
+        Dim f As New Cataloging.BookCover.FrmBookCover(bibno)
+        f.Show()
+        Dim front = Session.Find(Of WebBrowser)(f, "wbsFC")
+        Dim image As String = IO.Path.GetTempFileName() & ".png"
+        Using bmp As New Drawing.Bitmap(120, 160)
+            bmp.Save(image, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Dim upload = f.GetType.GetMethod("browseAndUpload", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Session.Answering("OK", Sub() upload.Invoke(f, New Object() {front, False}), image)
+        Dim files = Function() New BelsaVik.FileOperator().GetAllFile(Cataloging.BookCover.updUrl, "/images/" & bibno, BelsaVik.RetrieveType.filename, BelsaVik.SolrFilter.Begin)
+        Session.WaitFor(Function() files().Contains(bibno & "-fc-t.gif"))
+        ' The thumbnail is served where the editor and the manager read it
+        Using web As New Net.WebClient
+            Assert.True(web.DownloadData(Cataloging.BookCover.dwnUrl & "/" & bibno & "/" & bibno & "-fc-t.gif").Length > 0)
+        End Using
+        ' Right-clicked: Mono's control hands itself to its menu as the menu's source
+        GetType(ContextMenuStrip).GetMethod("SetSourceControl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(front.ContextMenuStrip, {front})
+        Session.Raise(f, "tsmDelCover_Click", Nothing, EventArgs.Empty)
+        Assert.DoesNotContain(bibno & "-fc-", files())
+        f.Close()
+        IO.File.Delete(image)
+    End Sub
+
 End Class
