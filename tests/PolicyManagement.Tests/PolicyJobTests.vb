@@ -51,4 +51,137 @@ Public Class PolicyJobTests
         Next
         Assert.Empty(failed)
     End Sub
+
+    ''' <summary>The tool strip button of that name on the screen.</summary>
+    Private Function Item(form As Control, name As String) As ToolStripItem
+        For Each strip In Controls(form).OfType(Of ToolStrip)
+            Dim found = strip.Items.Find(name, True)
+            If found.Length > 0 Then Return found(0)
+        Next
+        Throw New ArgumentException(name)
+    End Function
+
+    Private Iterator Function Controls(control As Control) As IEnumerable(Of Control)
+        For Each c As Control In control.Controls
+            Yield c
+            For Each d In Controls(c)
+                Yield d
+            Next
+        Next
+    End Function
+
+    <Fact>
+    Public Sub M01_AParameterSavesButATrueOrFalseOneKeepsItsKind()
+        db.Execute("update lib_parameter set value='1' where key='CirRDroundcount'")
+        Dim form = Open("mnuPOParameter")
+        Dim table = CType(Session.Find(Of DataGridView)(form, "dgvParam").DataSource, DataTable)
+        table.Select("key='UseAcqSerial'")(0)("value") = "maybe"
+        Dim said = Session.Answering("OK", Sub() Item(form, "tsbSave").PerformClick())
+        Assert.Contains("TRUE", said.Single)
+        table.RejectChanges()
+        table.Select("key='CirRDroundcount'")(0)("value") = "2"
+        Session.Answering("OK", Sub() Item(form, "tsbSave").PerformClick())
+        Assert.Equal("2", Scalar("select value from lib_parameter where key='CirRDroundcount'"))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M02_AnOfficerGroupIsSavedWithTheRolesTicked()
+        Dim name As String = "Group " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim group As New PolicyManagement.FrmOfficerGroup(PolicyManagement.OpenMode.New_Record, "")
+        group.Show()
+        Dim said = Session.Answering("OK", Sub() Session.Find(Of Button)(group, "btnSave").PerformClick())
+        Assert.Single(said)
+        Session.Find(Of TextBox)(group, "txtGroupName").Text = name
+        Session.Find(Of TreeView)(group, "trvRole").Nodes(0).Checked = True
+        Dim roles = group.CheckedRoles
+        Assert.NotEmpty(roles)
+        Session.Find(Of Button)(group, "btnSave").PerformClick()
+        Assert.Equal(DialogResult.OK, group.DialogResult)
+        Dim id = Scalar("select offgrpid from lib_ptofficergroup where offgrpname=:n", New SQLParam(":n", name))
+        Assert.Equal(roles.Count.ToString, Scalar("select count(*) from lib_ptofficeraccess where offgrpid=:id", New SQLParam(":id", id)))
+        group.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M04_ANewBranchIsSavedOpen()
+        Dim name As String = "Branch " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim location As New PolicyManagement.FrmLocation("", PolicyManagement.FormMode.View)
+        location.Show()
+        Session.Find(Of TextBox)(location, "txtLocationName").Text = name
+        Session.Find(Of TextBox)(location, "txtLocationInitial").Text = name.Substring(7)
+        Session.Answering("No", Sub() Session.Find(Of Button)(location, "btnSaveLocation").PerformClick())
+        Assert.Equal("1", Scalar("select locationstatus from lib_location where locationnamethai=:n", New SQLParam(":n", name)))
+    End Sub
+
+    <Fact>
+    Public Sub M05_APatronTypeNeedsItsThaiNameAndIsThenSaved()
+        Dim name As String = "Type " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim type As New PolicyManagement.FrmPatrontype("", 1)
+        type.Show()
+        Session.Find(Of ComboBox)(type, "cboPTTypeStatus").SelectedIndex = 1
+        Session.Find(Of ComboBox)(type, "cboPTTypeGroup").SelectedIndex = 0
+        Dim said = Session.Answering("OK", Sub() Session.Find(Of Button)(type, "btnPTTypeSave").PerformClick())
+        Assert.Single(said)
+        Session.Find(Of TextBox)(type, "txtPTTypename").Text = name
+        Session.Find(Of Button)(type, "btnPTTypeSave").PerformClick()
+        Assert.Equal(DialogResult.OK, type.DialogResult)
+        Assert.Equal("1", Scalar("select pttypestatus from lib_pttype where pttypenamethai=:n", New SQLParam(":n", name)))
+        type.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M07_ALoanRuleIsMergedForTheTickedBranchTypeAndClass()
+        Dim rule As New PolicyManagement.FrmPOCirAddCirpolicy(PolicyManagement.OpenMode.New_Record)
+        rule.Show()
+        Dim ids As New List(Of String)
+        For Each g In {"dgvLocation|Collocationid", "dgvPatrontype|Colpttypeid", "dgvItemclass|Colitemclassid"}
+            Dim grid = Session.Find(Of DataGridView)(rule, g.Split("|"c)(0))
+            grid.Rows(0).Cells(0).Value = True
+            ids.Add(CStr(grid.Rows(0).Cells(g.Split("|"c)(1)).Value))
+        Next
+        For Each box In {"CIRPERIOD", "MAXRENEWALBORROWING", "MAXHOLD", "MAXREPEATITEMHOLD", "MAXDAYBLOCK", "RENEWDAYBEFOREDUE", "DAYBEFORDUEDATE"}
+            Session.Find(Of TextBox)(rule, box).Text = "3"
+        Next
+        Session.Find(Of TextBox)(rule, "CIRPERIOD").Text = "14"
+        Session.Answering("Yes", Sub() Session.Find(Of Button)(rule, "btnSave").PerformClick())
+        Assert.Equal(DialogResult.OK, rule.DialogResult)
+        Dim keys = {New SQLParam(":l", ids(0)), New SQLParam(":p", ids(1)), New SQLParam(":i", ids(2))}
+        Assert.Equal("14", Scalar("select cirperiod from lib_ptpolicy where locationid=:l and pttypeid=:p and itemclassid=:i", keys))
+        rule.Close()
+        Dim form = Open("mnuPOCir")
+        Session.Find(Of TabControl)(form, "tbCirculation").SelectedTab = Session.Find(Of TabPage)(form, "tpCirculationPolicy")
+        Application.DoEvents()
+        Dim page = Controls(form).OfType(Of PolicyManagement.UcPOCirPolicy).Single
+        Assert.Contains(Session.Find(Of DataGridView)(page, "dgvRule").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("colcirperiod").Value).StartsWith("14"))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M15_APaymentTypeIsAddedByName()
+        Dim name As String = "Pay " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim detail As New PolicyManagement.FrmPaymentDetail("")
+        detail.Show()
+        Assert.Single(Session.Answering("OK", Sub() Session.Find(Of Button)(detail, "btnSuccess").PerformClick()))
+        Session.Find(Of TextBox)(detail, "txtName").Text = name
+        Session.Find(Of Button)(detail, "btnSuccess").PerformClick()
+        Assert.Equal(DialogResult.OK, detail.DialogResult)
+        Dim form = Open("mnuPOPayment")
+        Assert.Contains(Session.Find(Of DataGridView)(form, "dgvPayment").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ColName").Value) = name)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M21_AnItemClassNameMayNotRepeat()
+        Dim name As String = "Class " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        For Each expected In {DialogResult.OK, DialogResult.None}
+            Dim detail As New PolicyManagement.FrmItemClass
+            detail.Show()
+            Session.Find(Of TextBox)(detail, "txtName").Text = name
+            Session.Answering("OK", Sub() Session.Find(Of Button)(detail, "btnSuccess").PerformClick())
+            Assert.Equal(expected, detail.DialogResult)
+            detail.Close()
+        Next
+        Assert.Equal("1", Scalar("select count(*) from lib_itemclass where itemclassname=:n", New SQLParam(":n", name)))
+    End Sub
 End Class
