@@ -56,7 +56,7 @@ Partial Public Class FrmCirRDRequestInfo
             ' fees of 100, 50 (process 2) and 25 give 125.00.
             Dim totalcost As Double = (From p In dtreqitem
                                        Where Not lststatenotsum.Contains(p("rdcurrentprocess").ToString)
-                                       Select p.Field(Of Double)("feeprice")).Sum
+                                       Select CDbl(p("feeprice"))).Sum
             Me.txtsumfee.Text = totalcost.ToString("n2")
             ' Shipping and total come from the request's first row as stored; they are not
             ' recomputed from the item sum.
@@ -331,6 +331,7 @@ Partial Public Class FrmCirRDRequestInfo
                             rditem.itemid = dgrow.Cells("colitemid").Value.ToString
                     End Select
                     rditem.rditemid = dgrow.Cells("colrditemid").Value.ToString
+                    rditem.ddreqtypeid = dgrow.Cells("colddreqtypeid").Value.ToString
                     rditemlst.Add(rditem)
                 Next
 

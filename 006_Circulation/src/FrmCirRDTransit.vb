@@ -360,6 +360,7 @@ Public Class FrmCirRDTransit
                 postitem.actid = 7
                 postitem.itemid = drow.Cells("Colitemid").Value.ToString()
                 postitem.rditemid = drow.Cells("colrditemid").Value.ToString()
+                postitem.ddreqtypeid = drow.Cells("colrequesttypeid").Value.ToString()
                 postitemLst.Add(postitem)
 
             Next

@@ -109,7 +109,9 @@ insert into lib_item (itemid, barcode, bibid, callno, itemclassid, collectionid,
   union all select '6002-1', 'CIR0003', '6002', 'QA76.6 C67', 1, 1, 1, 1, 1, 1, 2500, 1, 0, 0 from dual
   union all select '6002-2', 'CIR0004', '6002', 'QA76.6 C67', 3, 1, 1, 1, 1, 1, 2500, 2, 0, 0 from dual
   union all select '6003-1', 'CIR0005', '6003', 'Z665 J66', 1, 1, 1, 1, 1, 1, 900, 1, 0, 0 from dual
-  union all select '6003-2', 'CIR0006', '6003', 'Z665 J66', 1, 1, 1, 2, 2, 1, 900, 2, 0, 0 from dual;
+  union all select '6003-2', 'CIR0006', '6003', 'Z665 J66', 1, 1, 1, 2, 2, 1, 900, 2, 0, 0 from dual
+  union all select '6003-3', 'CIR0007', '6003', 'Z665 J66', 1, 1, 27, 1, 1, 1, 900, 3, 0, 0 from dual
+  union all select '6001-3', 'CIR0008', '6001', 'DS571 ส45', 1, 1, 27, 1, 1, 1, 350, 3, 0, 0 from dual;
 
 insert into lib_ptmember (memberid, prefixid, fnamethai, lnamethai, fnameeng, lnameeng, email, mobile) values (1001, 1, 'สมชาย', 'ใจดี', 'Somchai', 'Jaidee', 'somchai@elverix.test', '0810000001');
 insert into lib_ptmember (memberid, prefixid, fnamethai, lnamethai, fnameeng, lnameeng, email, mobile) values (1002, 1, 'สมหญิง', 'รักเรียน', 'Somying', 'Rakrian', 'somying@elverix.test', '0810000002');
@@ -128,3 +130,32 @@ insert into lib_ddservicedate (ddlocationid, ddsdayofweek, ddstime)
   select 1, d.n, t.t from (select 0 n from dual union all select 1 from dual union all select 2 from dual union all select 3 from dual
   union all select 4 from dual union all select 5 from dual union all select 6 from dual) d, (select '100000' t from dual union all select '150000' from dual) t
   where not exists (select 1 from lib_ddservicedate where ddlocationid = 1);
+
+-- Resource delivery: the kinds of delivery, the steps of a request and of its items, the request
+-- kinds, a delivery point served from location 1 every day at 14:00, a carrier, and one request
+-- sent from the web catalogue by P1001 to that point (the program itself makes none): CIR0007 to borrow
+-- and pages 1-10 of CIR0008 copied; the catalogue marks both copies requested (status 27).
+insert into lib_nddtype (ddtypeid, ddtypenameeng, ddtypenamethai, defaultcost, delivery, file, statusid) values (1, 'File delivery', 'ส่งไฟล์', 0, '0', '1', 1);
+insert into lib_nddtype (ddtypeid, ddtypenameeng, ddtypenamethai, defaultcost, delivery, file, statusid) values (2, 'Point delivery', 'ส่งที่จุดบริการ', 0, '1', '0', 1);
+insert into lib_nddtype (ddtypeid, ddtypenameeng, ddtypenamethai, defaultcost, delivery, file, statusid) values (3, 'Home delivery', 'ส่งถึงบ้าน', 50, '1', '0', 1);
+insert into lib_nddreqprocess (reqprocessid, reqprocess, remarkstatus)
+  select 1, 'Order sent', 0 from dual union all select 2, 'Rejected by member', 0 from dual union all select 3, 'Rejected by officer', 0 from dual
+  union all select 4, 'Order received', 0 from dual union all select 5, 'Waiting for member approve change', 0 from dual
+  union all select 6, 'Waiting for transit', 0 from dual union all select 7, 'Delivered at the point', 0 from dual union all select 8, 'File delivered', 0 from dual
+  union all select 9, 'In transit to home', 0 from dual union all select 10, 'Delivered at home', 0 from dual
+  union all select 11, 'Waiting for member receive', 0 from dual union all select 12, 'In transit to the point', 0 from dual;
+insert into lib_nddprocess (processid, actdetail) select reqprocessid, reqprocess from lib_nddreqprocess;
+insert into lib_nddprocess (processid, actdetail) values (13, 'File being prepared');
+insert into lib_nddprocess (processid, actdetail) values (14, 'File sent');
+insert into lib_nddrequesttype (ddreqtypeid, ddreqtype, costrate, maxtotalcost, statusid) values (1, 'ยืมตัวเล่ม', 20, 0, 1);
+insert into lib_nddrequesttype (ddreqtypeid, ddreqtype, costrate, maxtotalcost, statusid) values (2, 'สำเนาเอกสาร', 1, 500, 1);
+insert into lib_nddlocation (locationid, pointdelflag, filedelflag, homedelflag, mainlibflag, shippingcost, duedateflag) values (1, '1', 1, 1, 1, 50, '0');
+insert into lib_nddpoint (pointid, pointname, ddpointid, ddpointname, status, statusid, pointtype) values (1, 'จุดรับหน้าอาคารเรียนรวม', 1, 'จุดรับหน้าอาคารเรียนรวม', 1, 1, 1);
+insert into lib_nddpointlink (pointlinkid, locationid, pointid, dayofweek, pointtime)
+  select d.n + 1, 1, 1, d.n, '140000' from (select 0 n from dual union all select 1 from dual union all select 2 from dual union all select 3 from dual
+  union all select 4 from dual union all select 5 from dual union all select 6 from dual) d;
+insert into lib_nddlogisticcomp (logisticcompid, logisticcompname, trackinglink) values (1, 'ไปรษณีย์ไทย', 'http://127.0.0.1/track?code=');
+insert into lib_nddrequest (requestid, requestcode, userid, ddtypeid, pointid, pointname, tel, locationid, requeststatus, rqcurrentprocess, requestdate, requesttime, shippingcost, totalcost, paymentstatus)
+  values (1, 'RD690001', 1001, 2, 1, 'จุดรับหน้าอาคารเรียนรวม', '0810000001', 1, 1, 1, '25691201', '090000', 0, 30, 0);
+insert into lib_nddreqitem (rditemid, requestid, itemid, ddreqtypeid, feeprice, copynum, page, rdcurrentprocess, rdstatus) values (1, 1, '6003-3', 1, 20, 1, null, 1, 1);
+insert into lib_nddreqitem (rditemid, requestid, itemid, ddreqtypeid, feeprice, copynum, page, rdcurrentprocess, rdstatus) values (2, 1, '6001-3', 2, 10, 1, '1-10', 1, 1);

@@ -21,6 +21,7 @@ CREATE TABLE lib_nddrequest (
     receivedcost NUMBER,
     refdoc VARCHAR2(255),
     requestid NUMBER,
+    requestcode VARCHAR2(50),
     requeststatus NUMBER,
     rqcurrentprocess VARCHAR2(255),
     sendfileemail VARCHAR2(255),

@@ -483,4 +483,72 @@ Public Class CirJobTests
         Assert.DoesNotContain(asked, Function(m) m.Contains("ไม่สำเร็จ"))
         form.Close()
     End Sub
+
+    ''' <summary>The seeded delivery request RD690001 (P1001 borrows CIR0007 and has CIR0008 copied, at a point) as the web catalogue sent it.</summary>
+    Private Sub ResetDeliveryRequest()
+        For Each itemid In {"6003-3", "6001-3"}
+            Reset(itemid)
+            db.Execute("update lib_item set itemstatusid = 27 where itemid = :itemid", New SQLParam(":itemid", itemid))
+        Next
+        db.Execute("update lib_nddrequest set rqcurrentprocess = 1, requeststatus = 1, paymentstatus = 0, shippingcost = 0, totalcost = 30, receivedcost = null, pointdelvdate = null, pointdelvtime = null where requestid = 1")
+        db.Execute("update lib_nddreqitem set rdcurrentprocess = 1, rdstatus = 1, cirid = null, changeflag = null where requestid = 1")
+    End Sub
+
+    Private Function RequestStep() As String
+        Return Scalar("select rqcurrentprocess from lib_nddrequest where requestid = 1")
+    End Function
+
+    ''' <summary>Opens RD690001 from the request list and runs work on its screen.</summary>
+    Private Function OnDeliveryRequest(list As Form, answer As String, work As Action(Of Global.Circulation.FrmCirRDRequestInfo)) As List(Of String)
+        Dim grid = Ctl(Of DataGridView)(list, "dgvRequestList")
+        Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColReqcode").Value) = "RD690001")
+        grid.CurrentCell = row.Cells("ColReqcode")
+        Return AskWithDialog(Of Global.Circulation.FrmCirRDRequestInfo)(work, answer, Sub() Raise(list, "dgvRequestList_CellDoubleClick", grid, New DataGridViewCellEventArgs(2, row.Index)))
+    End Function
+
+    <Fact>
+    Public Sub ADeliveryRequestIsAcceptedPaidLentSentAndReceivedAtItsPoint()
+        ResetDeliveryRequest()
+        Dim list = Session.OpenFromMenu(menu, "mnuRDreqlist")
+        OnDeliveryRequest(list, "Yes", Sub(f) Raise(f, "btnAccept_Click", Nothing, EventArgs.Empty))
+        Assert.Equal("4", RequestStep())
+        OnDeliveryRequest(list, "Yes", Sub(f)
+                                           Raise(f, "btnPay_Click", Nothing, EventArgs.Empty)
+                                           f.Close()
+                                       End Sub)
+        Assert.Equal("2", Scalar("select paymentstatus from lib_nddrequest where requestid = 1"))
+        list.Close()
+        Dim transit = Session.OpenFromMenu(menu, "mnuRDwaittransitpoint")
+        Enter(transit, "txtrequestcode", "RD690001")
+        AskWithDialog(Of Global.Circulation.FrmCirRDCheckout)(Sub(f)
+                                                                  Dim box = Ctl(Of TextBox)(f, "txtBarcode")
+                                                                  box.Text = "CIR0007"
+                                                                  Raise(f, "txtBarcode_KeyUp", box, New KeyEventArgs(Keys.Enter))
+                                                              End Sub, "OK", Sub() Enter(transit, "txtbarcode", "CIR0007"))
+        Assert.Equal("1", Scalar("select count(*) from lib_circulation where itemid = '6003-3' and userid = 1001 and returndate is null"))
+        Ask("OK", Sub()
+                      Enter(transit, "txtbarcode", "CIR0007")
+                      Enter(transit, "txtbarcode", "CIR0008")
+                  End Sub)
+        Assert.Equal("6", RequestStep())
+        transit.Close()
+        SaveSetting("belsavik3_0", "cirsetting", "currentrdpoint", "1")
+        Dim receive = Session.OpenFromMenu(menu, "mnuRDwaitreceivepoint")
+        Enter(receive, "txtrequestcode", "RD690001")
+        Ask("OK", Sub()
+                      Enter(receive, "txtbarcode", "CIR0007")
+                      Enter(receive, "txtbarcode", "CIR0008")
+                  End Sub)
+        Assert.Equal("11", RequestStep())
+        receive.Close()
+        list = Session.OpenFromMenu(menu, "mnuRDreqlist")
+        OnDeliveryRequest(list, "Yes", Sub(f) Raise(f, "btnUserReceived_Click", Nothing, EventArgs.Empty))
+        Assert.Equal("7", RequestStep())
+        list.Close()
+        Dim shelf = Session.OpenFromMenu(menu, "mnuRDwaitonshelf")
+        Assert.Contains(Ctl(Of DataGridView)(shelf, "dgvItemHold").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("colbarcode").Value) = "CIR0008")
+        Ask("OK", Sub() Enter(shelf, "txtBarcode", "CIR0008"))
+        Assert.Equal("0", Scalar("select count(*) from lib_cirwaitonshelf where itemid = '6001-3'"))
+        shelf.Close()
+    End Sub
 End Class
