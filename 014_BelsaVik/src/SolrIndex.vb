@@ -1069,7 +1069,8 @@ Public Class SolrIndex
 
         If err = "" Then
             For Each dr As DataRow In dt.Rows
-                source.Add(dr("source").ToString)
+                ' The stored field ends with the field terminator Chr(30), which XML can't carry.
+                source.Add(dr("source").ToString.Replace(Chr(30), ""))
             Next
         Else
             MessageBox.Show(err, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
