@@ -185,15 +185,15 @@ Public Class SearchBasicIndex
                         "from(select phrasedisplay,  hit,it.indexid,rownum as numrow,hhit " &
                         "from(select indexid,  count(distinct bibid) as hit, count(distinct holdingid) as hhit " &
                         "from(select it.indexid, pt.bibid, holdingid " &
-                        "from lib_i" & searchType.ToString & " it, " &
-                            "lib_p" & searchType.ToString & " pt, " &
+                        "from lib_i" & FirstName(searchType) & " it, " &
+                            "lib_p" & FirstName(searchType) & " pt, " &
                             "lib_srlmarcholding h " &
                         "where it.indexid = pt.indexid " &
                         "and h.bibid = pt.bibid" &
                         " and substr(leader,6,1) <> 'd' " &
                         "and lower(phrasedisplay) like lower(:Keyword) " &
                         If(searchLocID = "0", "", "and h.locationid=:Location") & ") group by indexid) indx, " &
-                        "lib_i" & searchType.ToString & " it " &
+                        "lib_i" & FirstName(searchType) & " it " &
                         "where indx.indexid=it.indexid " &
                         "order by lpad(it.numbersort, 10), it.phrasesort) " &
                         "where numrow<=:RowStop and numrow>=:RowStart "
@@ -202,14 +202,14 @@ Public Class SearchBasicIndex
                     ' record status. 'd' there marks a deleted record, and those are left out. The
                     ' count uses the same joins and keyword and location filters as the search
                     ' above.
-                    strTotal = "select count(distinct lib_p" & searchType.ToString & ".indexid) from lib_i" & searchType.ToString & ", lib_p" & searchType.ToString & ", lib_srlmarcholding " &
-                        "where lib_i" & searchType.ToString & ".indexid = lib_p" & searchType.ToString & ".indexid " &
-                        "and lib_p" & searchType.ToString & ".bibid = lib_srlmarcholding.bibid " &
+                    strTotal = "select count(distinct lib_p" & FirstName(searchType) & ".indexid) from lib_i" & FirstName(searchType) & ", lib_p" & FirstName(searchType) & ", lib_srlmarcholding " &
+                        "where lib_i" & FirstName(searchType) & ".indexid = lib_p" & FirstName(searchType) & ".indexid " &
+                        "and lib_p" & FirstName(searchType) & ".bibid = lib_srlmarcholding.bibid " &
                         "and substr(leader,6,1) <> 'd' " &
                         "and lower(phrasedisplay) like lower(:Keyword) " &
                         If(searchLocID = "0", "", "and lib_srlmarcholding.locationid=:Location")
 
-                    strFacet1 = "select distinct pt.bibid from lib_i" & searchType.ToString & " it, lib_p" & searchType.ToString & " pt left join lib_srlmarcholding h on pt.bibid=h.bibid " &
+                    strFacet1 = "select distinct pt.bibid from lib_i" & FirstName(searchType) & " it, lib_p" & FirstName(searchType) & " pt left join lib_srlmarcholding h on pt.bibid=h.bibid " &
                         "where it.indexid=pt.indexid and lower(it.keyword) like lower(:Keyword) " & If(searchLocID = "0", "", "and h.locationid=:Location")
                 Else
                     strSearch = "select indexid, phrasedisplay keyword, hit, hhit " &
@@ -217,17 +217,17 @@ Public Class SearchBasicIndex
                             "from (select phrasedisplay, hit,hhit, it.indexid from " &
                                 "(select indexid, count(distinct bibid) as hit,count(distinct holdingid) as hhit " &
                                 "from (select it.indexid, pt.bibid,holdingid " &
-                                "from lib_i" & searchType.ToString & " it, " &
-                                    "lib_p" & searchType.ToString & " pt join (" & strFacet & ") facet on pt.bibid=facet.bibid left join lib_srlmarcholding h on h.bibid = pt.bibid " &
+                                "from lib_i" & FirstName(searchType) & " it, " &
+                                    "lib_p" & FirstName(searchType) & " pt join (" & strFacet & ") facet on pt.bibid=facet.bibid left join lib_srlmarcholding h on h.bibid = pt.bibid " &
                                     "where it.indexid=pt.indexid and lower(phrasedisplay) like lower(:Keyword) " & If(searchLocID = "0", "", "and h.locationid=:Location") & ")group by indexid) indx, " &
-                            "lib_i" & searchType.ToString & " it where indx.indexid=it.indexid " &
+                            "lib_i" & FirstName(searchType) & " it where indx.indexid=it.indexid " &
                         "order by lpad(it.numbersort, 10), it.phrasesort)) " &
                         "where numrow<=:RowStop and numrow>=:RowStart "
 
-                    strTotal = "select count(distinct it.indexid) from lib_i" & searchType.ToString & " it, lib_p" & searchType.ToString & " pt join (" & strFacet & ") facet on pt.bibid=facet.bibid left join lib_srlmarcholding h on pt.bibid=h.bibid " &
+                    strTotal = "select count(distinct it.indexid) from lib_i" & FirstName(searchType) & " it, lib_p" & FirstName(searchType) & " pt join (" & strFacet & ") facet on pt.bibid=facet.bibid left join lib_srlmarcholding h on pt.bibid=h.bibid " &
                         "where it.indexid=pt.indexid and lower(it.keyword) like lower(:Keyword) " & If(searchLocID = "0", "", "and h.locationid=:Location")
 
-                    strFacet1 = "select distinct pt.bibid from lib_i" & searchType.ToString & " it, lib_p" & searchType.ToString & " pt join (" & strFacet & ") facet on pt.bibid=facet.bibid left join lib_srlmarcholding h on pt.bibid=h.bibid " &
+                    strFacet1 = "select distinct pt.bibid from lib_i" & FirstName(searchType) & " it, lib_p" & FirstName(searchType) & " pt join (" & strFacet & ") facet on pt.bibid=facet.bibid left join lib_srlmarcholding h on pt.bibid=h.bibid " &
                         "where it.indexid=pt.indexid and lower(it.keyword) like lower(:Keyword) " & If(searchLocID = "0", "", "and h.locationid=:Location")
                 End If
             Case BelsaVik.SearchFrom.b_import
@@ -238,37 +238,37 @@ Public Class SearchBasicIndex
                     strSearch = "select b.indexid, b.phrasedisplay keyword,rownum numrow,c.jmarcid as bibid " &
                         "from(select a.*,rownum numrow " &
                         "from(select ij.indexid,ij.phrasedisplay, ij.phrasesort " &
-                        "from lib_i" & searchType.ToString & " ij, lib_p" & searchType.ToString & " pj where pj.jmarcid in(select lib_srljmarcindex.jmarcid from lib_srljmarcindex where checkinid is not null)and ij.indexid = pj.indexid and lower(phrasesort) like lower(:Keyword)" &
+                        "from lib_i" & FirstName(searchType) & " ij, lib_p" & FirstName(searchType) & " pj where pj.jmarcid in(select lib_srljmarcindex.jmarcid from lib_srljmarcindex where checkinid is not null)and ij.indexid = pj.indexid and lower(phrasesort) like lower(:Keyword)" &
                         "order by lpad(ij.numbersort, 10))" &
                         "a) b , " &
-                        "lib_p" & searchType.ToString & " c, " &
+                        "lib_p" & FirstName(searchType) & " c, " &
                         "lib_srljfilter d " &
                         "where numrow<=:RowStop and numrow>=:RowStart " & If(searchLocID = "0", "", " and d.locationid=:Location") & " and b.indexid = c.indexid and c.jmarcid = d.jmarcid " &
                         "order by numrow"
                     strTotal = "select count(distinct ij.indexid) " &
-                        "from lib_i" & searchType.ToString & " ij, " &
-                            "lib_p" & searchType.ToString & " pj, " &
+                        "from lib_i" & FirstName(searchType) & " ij, " &
+                            "lib_p" & FirstName(searchType) & " pj, " &
                             "lib_srljmarcindex c, " &
                             "lib_srljfilter d " &
                         "where lower(ij.phrasesort) like lower(:Keyword) and ij.indexid = pj.indexid " &
                             "and pj.jmarcid = c.jmarcid and c.jmarcid = d.jmarcid " &
                             If(searchLocID = "0", "", " and d.locationid=:Location") & " and c.checkinid Is Not null"
 
-                    strFacet1 = "select distinct pj.jmarcid from lib_i" & searchType.ToString & " ij, lib_p" & searchType.ToString & " pj left join lib_srljfilter j on pj.jmarcid=j.jmarcid " &
+                    strFacet1 = "select distinct pj.jmarcid from lib_i" & FirstName(searchType) & " ij, lib_p" & FirstName(searchType) & " pj left join lib_srljfilter j on pj.jmarcid=j.jmarcid " &
                         "where ij.indexid=pj.indexid and lower(ij.keyword) like lower(:Keyword) " & If(searchLocID = "0", "", "and j.locationid=:Location")
                 Else
                     strSearch = "select b.indexid, b.phrasedisplay keyword,rownum numrow,c.jmarcid as bibid " &
                         "from(select a.*,rownum numrow " &
                         "from(select ij.indexid,ij.phrasedisplay, ij.phrasesort " &
-                        "from lib_i" & searchType.ToString & " ij, lib_p" & searchType.ToString & " pj where pj.jmarcid in(select lib_srljmarcindex.jmarcid from lib_srljmarcindex where checkinid is not null)and ij.indexid = pj.indexid and lower(phrasesort) like lower(:Keyword)" &
+                        "from lib_i" & FirstName(searchType) & " ij, lib_p" & FirstName(searchType) & " pj where pj.jmarcid in(select lib_srljmarcindex.jmarcid from lib_srljmarcindex where checkinid is not null)and ij.indexid = pj.indexid and lower(phrasesort) like lower(:Keyword)" &
                         "order by lpad(ij.numbersort, 10))" &
                         "a) b , " &
-                        "lib_p" & searchType.ToString & " c, " &
+                        "lib_p" & FirstName(searchType) & " c, " &
                         "lib_srljfilter d " &
                         "where numrow<=:RowStop and numrow>=:RowStart " & If(searchLocID = "0", "", " and d.locationid=:Location") & " and b.indexid = c.indexid and c.jmarcid = d.jmarcid " &
                         "order by numrow"
 
-                    strFacet1 = "select distinct pj.jmarcid from lib_i" & searchType.ToString & " ij, lib_p" & searchType.ToString & " pj join (" & strFacet & ") facet on pj.jmarcid=facet.jmarcid left join lib_srljfilter j on pj.jmarcid=j.jmarcid " &
+                    strFacet1 = "select distinct pj.jmarcid from lib_i" & FirstName(searchType) & " ij, lib_p" & FirstName(searchType) & " pj join (" & strFacet & ") facet on pj.jmarcid=facet.jmarcid left join lib_srljfilter j on pj.jmarcid=j.jmarcid " &
                         "where ij.indexid=pj.indexid and lower(ij.keyword) like lower(:Keyword) " & If(searchLocID = "0", "", "and j.jmarcid=:Location")
                 End If
             Case BelsaVik.SearchFrom.a_import
@@ -296,7 +296,7 @@ Public Class SearchBasicIndex
                     strFacet1 = "select distinct pj.jmarcid from lib_ijtitle ij, lib_pjtitle pj left join lib_srljfilter j on pj.jmarcid=j.jmarcid " &
                         "where ij.indexid=pj.indexid and lower(ij.keyword) like lower(:Keyword) " & If(searchLocID = "0", "", "and j.locationid=:Location")
                 Else
-                    strFacet1 = "select distinct pj.jmarcid from lib_i" & searchType.ToString & " ij, lib_p" & searchType.ToString & " pj join (" & strFacet & ") facet on pj.jmarcid=facet.jmarcid left join lib_srljfilter j on pj.jmarcid=j.jmarcid " &
+                    strFacet1 = "select distinct pj.jmarcid from lib_i" & FirstName(searchType) & " ij, lib_p" & FirstName(searchType) & " pj join (" & strFacet & ") facet on pj.jmarcid=facet.jmarcid left join lib_srljfilter j on pj.jmarcid=j.jmarcid " &
                         "where ij.indexid=pj.indexid and lower(ij.keyword) like lower(:Keyword) " & If(searchLocID = "0", "", "and j.jmarcid=:Location")
                 End If
 
@@ -312,7 +312,7 @@ Public Class SearchBasicIndex
                     strFacet1 = "select distinct pj.jmarcid from lib_ijtitle ij, lib_pjtitle pj left join lib_srljfilter j on pj.jmarcid=j.jmarcid " &
                                 "where ij.indexid=pj.indexid and lower(ij.keyword) like lower(:Keyword) " & If(searchLocID = "0", "", "and j.locationid=:Location")
                 Else
-                    strFacet1 = "select distinct pj.jmarcid from lib_i" & searchType.ToString & " ij, lib_p" & searchType.ToString & " pj join (" & strFacet & ") facet on pj.jmarcid=facet.jmarcid left join lib_srljfilter j on pj.jmarcid=j.jmarcid " &
+                    strFacet1 = "select distinct pj.jmarcid from lib_i" & FirstName(searchType) & " ij, lib_p" & FirstName(searchType) & " pj join (" & strFacet & ") facet on pj.jmarcid=facet.jmarcid left join lib_srljfilter j on pj.jmarcid=j.jmarcid " &
                                 "where ij.indexid=pj.indexid and lower(ij.keyword) like lower(:Keyword) " & If(searchLocID = "0", "", "and j.jmarcid=:Location")
                 End If
 
@@ -320,15 +320,15 @@ Public Class SearchBasicIndex
                 If strFacet = "" Then
                     ' hit counts distinct jmarcid per index entry, over records whose checkinid is
                     ' set.
-                    strSearch = "select indexid, phrasedisplay keyword,hit from(select phrasedisplay, hit, ij.indexid, rownum as numrow from(select indexid,count(distinct jmarcid) as hit from(select ij.indexid,pj.jmarcid from lib_i" & searchType.ToString & " ij, " &
-                        "lib_p" & searchType.ToString & " pj, lib_srljfilter jf, lib_srljmarcindex jm " &
+                    strSearch = "select indexid, phrasedisplay keyword,hit from(select phrasedisplay, hit, ij.indexid, rownum as numrow from(select indexid,count(distinct jmarcid) as hit from(select ij.indexid,pj.jmarcid from lib_i" & FirstName(searchType) & " ij, " &
+                        "lib_p" & FirstName(searchType) & " pj, lib_srljfilter jf, lib_srljmarcindex jm " &
                         "where ij.indexid = pj.indexid and jf.jmarcid = pj.jmarcid and (jf.jmarcid   =jm.jmarcid) and jm.checkinid is not null and lower(phrasedisplay) like lower(:Keyword) " &
-                        If(searchLocID = "0", "", "and jf.locationid=:Location") & ")group by indexid) indx,lib_i" & searchType.ToString & " ij where indx.indexid=ij.indexid order by lpad(ij.numbersort, 10),ij.phrasesort)where numrow<=:rowstop and numrow  >=:rowstart"
-                    strTotal = "select count(distinct ij.indexid) from lib_i" & searchType.ToString & " ij, lib_p" & searchType.ToString & " pj, lib_srljmarcindex c, lib_srljfilter d where lower(ij.phrasesort) like lower(:Keyword) and ij.indexid = pj.indexid and pj.jmarcid = c.jmarcid and c.jmarcid = d.jmarcid " & If(searchLocID = "0", "", " and d.locationid=:Location") & " and c.checkinid Is Not null"
-                    strFacet1 = "select distinct pj.jmarcid from lib_i" & searchType.ToString & " ij, lib_p" & searchType.ToString & " pj left join lib_srljfilter j on pj.jmarcid=j.jmarcid " &
+                        If(searchLocID = "0", "", "and jf.locationid=:Location") & ")group by indexid) indx,lib_i" & FirstName(searchType) & " ij where indx.indexid=ij.indexid order by lpad(ij.numbersort, 10),ij.phrasesort)where numrow<=:rowstop and numrow  >=:rowstart"
+                    strTotal = "select count(distinct ij.indexid) from lib_i" & FirstName(searchType) & " ij, lib_p" & FirstName(searchType) & " pj, lib_srljmarcindex c, lib_srljfilter d where lower(ij.phrasesort) like lower(:Keyword) and ij.indexid = pj.indexid and pj.jmarcid = c.jmarcid and c.jmarcid = d.jmarcid " & If(searchLocID = "0", "", " and d.locationid=:Location") & " and c.checkinid Is Not null"
+                    strFacet1 = "select distinct pj.jmarcid from lib_i" & FirstName(searchType) & " ij, lib_p" & FirstName(searchType) & " pj left join lib_srljfilter j on pj.jmarcid=j.jmarcid " &
                         "where ij.indexid=pj.indexid and lower(ij.keyword) like lower(:Keyword) " & If(searchLocID = "0", "", "and j.locationid=:Location")
                 Else
-                    strFacet1 = "select distinct pj.jmarcid from lib_i" & searchType.ToString & " ij, lib_p" & searchType.ToString & " pj join (" & strFacet & ") facet on pj.jmarcid=facet.jmarcid left join lib_srljfilter j on pj.jmarcid=j.jmarcid " &
+                    strFacet1 = "select distinct pj.jmarcid from lib_i" & FirstName(searchType) & " ij, lib_p" & FirstName(searchType) & " pj join (" & strFacet & ") facet on pj.jmarcid=facet.jmarcid left join lib_srljfilter j on pj.jmarcid=j.jmarcid " &
                         "where ij.indexid=pj.indexid and lower(ij.keyword) like lower(:Keyword) " & If(searchLocID = "0", "", "and j.jmarcid=:Location")
                 End If
 
@@ -344,7 +344,7 @@ Public Class SearchBasicIndex
                     strFacet1 = "select distinct pj.jmarcid from lib_ijtitle ij, lib_pjtitle pj left join lib_srljfilter j on pj.jmarcid=j.jmarcid " &
                                 "where ij.indexid=pj.indexid and lower(ij.keyword) like lower(:Keyword) " & If(searchLocID = "0", "", "and j.locationid=:Location")
                 Else
-                    strFacet1 = "select distinct pj.jmarcid from lib_i" & searchType.ToString & " ij, lib_p" & searchType.ToString & " pj join (" & strFacet & ") facet on pj.jmarcid=facet.jmarcid left join lib_srljfilter j on pj.jmarcid=j.jmarcid " &
+                    strFacet1 = "select distinct pj.jmarcid from lib_i" & FirstName(searchType) & " ij, lib_p" & FirstName(searchType) & " pj join (" & strFacet & ") facet on pj.jmarcid=facet.jmarcid left join lib_srljfilter j on pj.jmarcid=j.jmarcid " &
                                 "where ij.indexid=pj.indexid and lower(ij.keyword) like lower(:Keyword) " & If(searchLocID = "0", "", "and j.jmarcid=:Location")
                 End If
             Case BelsaVik.SearchFrom.newbook
@@ -435,7 +435,7 @@ Public Class SearchBasicIndex
             Case BelsaVik.SearchFrom.a_alpha, BelsaVik.SearchFrom.a_browse_alpha
                 ' Enum member names double as table suffixes. a_alpha and a_browse_alpha both give
                 ' "a", which reads lib_ia and lib_pa. Renaming a member changes the table queried.
-                Dim searchFrom = searchType.ToString().Replace("_alpha", "").Replace("_browse", "")
+                Dim searchFrom = FirstName(searchType).Replace("_alpha", "").Replace("_browse", "")
 
                 If pageNo >= 1 Then '------------ หน้าถัดไป
                     ' The key is split into a leading number and the text after it. The number is
@@ -489,7 +489,7 @@ Public Class SearchBasicIndex
                         "where (numrow >= :RowStart) and (numrow <= :RowStop) "
                 End If
             Case BelsaVik.SearchFrom.a_import_alpha, BelsaVik.SearchFrom.a_import_browse_alpha
-                Dim searchFrom = searchType.ToString().Replace("_alpha", "").Replace("_browse", "").Replace("_import", "")
+                Dim searchFrom = FirstName(searchType).Replace("_alpha", "").Replace("_browse", "").Replace("_import", "")
 
                 If pageNo >= 1 Then '------------ หน้าถัดไป
                     ' This uses the same forward and backward split as above, over records whose
@@ -502,7 +502,7 @@ Public Class SearchBasicIndex
             Case BelsaVik.SearchFrom.b_alpha, BelsaVik.SearchFrom.s_alpha, BelsaVik.SearchFrom.b_import_alpha, BelsaVik.SearchFrom.s_import_alpha
                 ' "_import" is also stripped, so s_import_alpha gives "s", which reads lib_is and
                 ' lib_ps.
-                Dim searchFrom = searchType.ToString().Replace("_alpha", "").Replace("_browse", "").Replace("_import", "")
+                Dim searchFrom = FirstName(searchType).Replace("_alpha", "").Replace("_browse", "").Replace("_import", "")
 
                 If pageNo >= 1 Then '------------ หน้าถัดไป
                     ' hit counts distinct jmarcid per index entry.
