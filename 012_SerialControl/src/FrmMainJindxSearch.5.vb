@@ -377,6 +377,8 @@ Partial Public Class FrmMainJindxSearch
         dt.Rows.InsertAt(dr, 0)
         ' DisplayMember and ValueMember are set before DataSource, so the first binding already
         ' uses these columns.
+        ' Mono binds a list in a tool strip only once it has its form's binding context.
+        tscLocationfilter.ComboBox.BindingContext = Me.BindingContext
         tscLocationfilter.ComboBox.DisplayMember = "locationname"
         tscLocationfilter.ComboBox.ValueMember = "locationid"
         tscLocationfilter.ComboBox.DataSource = dt

@@ -121,7 +121,9 @@ Public Class UscArticleEditor
         dgvWorksheet.EndEdit()
         Dim rows = dgvWorksheet.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow AndAlso CStr(r.Cells(0).Value) <> "").ToList
         For Each r In rows
-            Dim msg As String = _verify.VerifyData(CStr(r.Cells(0).Value), If(CStr(r.Cells(1).Value), " "), If(CStr(r.Cells(2).Value), " "), If(CStr(r.Cells(3).Value), ""))
+            ' The article format checks a blank indicator written as "#".
+            Dim ind1 As String = If(CStr(r.Cells(1).Value), "").Trim, ind2 As String = If(CStr(r.Cells(2).Value), "").Trim
+            Dim msg As String = _verify.VerifyData(CStr(r.Cells(0).Value), If(ind1 = "", "#", ind1), If(ind2 = "", "#", ind2), If(CStr(r.Cells(3).Value), ""))
             If msg <> "" Then
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "05", formID, 1, "1") & vbNewLine & msg, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub

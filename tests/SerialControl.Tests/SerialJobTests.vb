@@ -17,16 +17,16 @@ Public Class SerialJobTests
         Return db.GetResult(sql, params)
     End Function
 
-    ''' <summary>Runs action while the dialog of type T it opens is handled by onDialog.</summary>
-    Friend Shared Sub WithDialog(Of T As Form)(onDialog As Action(Of T), action As Action)
+    ''' <summary>Runs action while onForm handles the first open window that match picks (a dialog action shows).</summary>
+    Friend Shared Sub WithForm(match As Func(Of Form, Boolean), onForm As Action(Of Form), action As Action)
         Dim handled As Boolean = False
         Dim tm As New Timer With {.Interval = 150}
         AddHandler tm.Tick, Sub()
-                                Dim f As T = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
+                                Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso match(x))
                                 If handled OrElse f Is Nothing Then Return
                                 handled = True
                                 tm.Stop()
-                                onDialog(f)
+                                onForm(f)
                             End Sub
         tm.Start()
         Try
@@ -35,6 +35,19 @@ Public Class SerialJobTests
             tm.Stop()
             tm.Dispose()
         End Try
+    End Sub
+
+    Friend Shared Sub WithDialog(Of T As Form)(onDialog As Action(Of T), action As Action)
+        WithForm(Function(f) TypeOf f Is T, Sub(f) onDialog(CType(f, T)), action)
+    End Sub
+
+    ''' <summary>Runs action, typing text into the InputBox it asks.</summary>
+    Friend Shared Sub WithInput(text As String, action As Action)
+        WithForm(Function(f) f.GetType Is GetType(Form) AndAlso f.Controls.OfType(Of TextBox).Any,
+                 Sub(f)
+                     f.Controls.OfType(Of TextBox).First.Text = text
+                     f.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                 End Sub, action)
     End Sub
 
     ''' <summary>
@@ -80,5 +93,53 @@ Public Class SerialJobTests
         Assert.Equal("29", Scalar("select checkstatus from lib_srlcheckin where checkinid=:c", New SQLParam(":c", second)))
         checkin.Close()
         search.Close()
+    End Sub
+
+    ''' <summary>E02: the ISSN typed at the quick check-in receives the earliest issue still awaited (the late April one).</summary>
+    <Fact>
+    Public Sub QuickCheckInReceivesTheEarliestAwaitedIssueOfTheIssn()
+        Dim said As New List(Of String)
+        WithInput("1234-5679", Sub() said = Session.Answering("Yes", Sub() Session.OpenFromMenu(menu, "ChnodeQuickCk")))
+        Assert.Contains("Journal of Library Science", said(0))
+        Assert.Equal("29", Scalar("select checkstatus from lib_srlcheckin where checkinid=4"))
+        Assert.Equal("28", Scalar("select checkstatus from lib_srlcheckin where checkinid=5"))
+    End Sub
+
+    ''' <summary>
+    ''' E03: a received issue waiting for its articles gets one through the article worksheet; the
+    ''' article is stored, put in the article title index and found by the article search.
+    ''' </summary>
+    <Fact>
+    Public Sub AnArticleOfAReceivedIssueIsIndexedAndFound()
+        Dim index = Session.OpenFromMenu(menu, "nodeArticle")
+        Dim waiting = Session.Find(Of DataGridView)(index, "dgvMainIndex")
+        Dim row = waiting.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ColChkid").Value) = "1")
+        waiting.CurrentCell = row.Cells("ColNew")
+        Session.Raise(index, "dgvMainIndex_CellContentClick", waiting, New DataGridViewCellEventArgs(waiting.Columns("ColNew").Index, row.Index))
+        Dim articles = CType(BelsaVik.PublicVar.MainForm.ActiveMdiChild, SerialControl.FrmAddArticles)
+        Dim sheet = Session.Find(Of DataGridView)(articles._WsEditor, "dgvWorksheet")
+        For Each r As DataGridViewRow In sheet.Rows
+            Select Case CStr(r.Cells(0).Value)
+                Case "100" : r.Cells(3).Value = "$aสมชาย ใจดี"
+                Case "245" : r.Cells(3).Value = "$aนิสัยการอ่านของนักศึกษา"
+                Case "650" : r.Cells(3).Value = "$aการอ่าน"
+            End Select
+        Next
+        Dim said = Session.Answering("OK", Sub() Session.Raise(articles._WsEditor, "btnSave_Click", sheet, EventArgs.Empty))
+        Dim jmarc As String = articles._WsEditor.GetJmarcid
+        Assert.True(jmarc <> "j########", String.Join(" | ", said))
+        Assert.Equal("1", Scalar("select checkinid from lib_srljmarcindex where jmarcid=:j", New SQLParam(":j", jmarc)))
+        Assert.Equal("นิสัยการอ่านของนักศึกษา", Scalar("select title from lib_srljfilter where jmarcid=:j", New SQLParam(":j", jmarc)))
+        Assert.Equal("44", Scalar("select idxfinishstatus from lib_srlcheckin where checkinid=1"))
+        Assert.True(Scalar("select count(*) from lib_pjtitle where jmarcid=:j", New SQLParam(":j", jmarc)) <> "0", String.Join(" | ", said))
+        said = Session.Answering("Yes", Sub() articles.Close())
+        Assert.Equal("45", Scalar("select idxfinishstatus from lib_srlcheckin where checkinid=1"))
+        Dim types = Session.Find(Of ComboBox)(index, "cmbType")
+        types.SelectedIndex = types.Items.Cast(Of DataRowView).ToList.FindIndex(Function(r) Not IsDBNull(r("value")) AndAlso CInt(r("value")) = BelsaVik.SearchFrom.NAME_JOURNALS)
+        Session.Find(Of TextBox)(index, "txtSearch").Text = "นิสัยการอ่าน"
+        Session.Raise(index, "btnSearch_Click", Session.Find(Of Button)(index, "btnSearch"), EventArgs.Empty)
+        Dim found = Session.Find(Of DataGridView)(index, "tgvSearch")
+        Assert.Contains(found.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ColKey").Value).Contains("นิสัยการอ่านของนักศึกษา"))
+        index.Close()
     End Sub
 End Class
