@@ -11,3 +11,8 @@ insert ignore into lib_parameter (`key`, value) values ('SendmailAuth', '25;Fals
 insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (11, 'Member Card', null, 1, 0);
 insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (27, 'Self Check', null, 1, 0);
 insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (29, 'Resource Delivery', null, 1, 0);
+-- The self-check (SIP2) screen messages in each language (M13 edits them).
+insert into lib_sip2lang (code, language) values ('000', 'English');
+insert into lib_sip2lang (code, language) values ('001', 'Thai');
+insert into lib_sip2msg (langcode, checkoutok, checkinok, renewok, patronblocked, itemnotfound) values ('000', 'Item checked out', 'Item checked in', 'Item renewed', 'Please contact the library staff', 'Item not found');
+insert into lib_sip2msg (langcode, checkoutok, checkinok, renewok, patronblocked, itemnotfound) values ('001', 'ยืมเรียบร้อย', 'คืนเรียบร้อย', 'ยืมต่อเรียบร้อย', 'กรุณาติดต่อเจ้าหน้าที่', 'ไม่พบรายการ');
