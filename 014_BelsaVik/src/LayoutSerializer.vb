@@ -24,8 +24,9 @@ Public Class LayoutSerializer
             For Each pInfo As PropertyInfo In ControlType.GetProperties
                 If pInfo.CanWrite Then
                     value = pInfo.GetValue(ctrl, Nothing)
-                    ' Check if the value is nothing or of a serializable type
-                    If value Is Nothing OrElse value.GetType.IsSerializable Then
+                    ' Check if the value is nothing or of a serializable type (Mono's standard
+                    ' cursors are marked serializable but hold no data and throw when written)
+                    If value Is Nothing OrElse (value.GetType.IsSerializable AndAlso Not TypeOf value Is Cursor) Then
                         Me.Properties.Add(pInfo.Name, value)
                     End If
                 End If
