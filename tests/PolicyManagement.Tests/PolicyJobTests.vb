@@ -184,4 +184,73 @@ Public Class PolicyJobTests
         Next
         Assert.Equal("1", Scalar("select count(*) from lib_itemclass where itemclassname=:n", New SQLParam(":n", name)))
     End Sub
+
+    <Fact>
+    Public Sub M06_ACardTemplateIsSavedAndMadeItsTypesOnlyDefault()
+        Dim name As String = "card " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim card As New PolicyManagement.FrmCardTemplate
+        card.Show()
+        Session.Find(Of TextBox)(card, "txtName").Text = name
+        Dim type = Session.Find(Of ComboBox)(card, "cmbType")
+        type.SelectedIndex = 0
+        Session.Answering("OK", Sub() Session.Find(Of Button)(card, "btnSave").PerformClick())
+        card.Close()
+        Dim id = Scalar("select cardid from lib_ptcardtemplate where cardname=:n and template is not null", New SQLParam(":n", name))
+        Assert.NotEqual("", id)
+        Dim form = Open("mnuManageCardTemplate")
+        Dim list = Session.Find(Of ListView)(form, "lvwTemplate")
+        list.Items.Cast(Of ListViewItem).Single(Function(i) i.SubItems(2).Text = id).Selected = True
+        Item(form, "tsbDefault").PerformClick()
+        Assert.Equal("1", Scalar("select isdefault from lib_ptcardtemplate where cardid=:id", New SQLParam(":id", id)))
+        Assert.Equal("1", Scalar("select count(*) from lib_ptcardtemplate where isdefault='1' and cardtypeid=(select cardtypeid from lib_ptcardtemplate where cardid=:id)", New SQLParam(":id", id)))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M08_ABranchSettingSavesLostDaysPrintingAndReturnBranches()
+        Dim setting As New PolicyManagement.FrmAddLocationSetting("1")
+        setting.Show()
+        Session.Find(Of TextBox)(setting, "txtLostDay").Text = "45"
+        Session.Find(Of RadioButton)(setting, "rbtSlip").Checked = True
+        For Each r As DataGridViewRow In Session.Find(Of DataGridView)(setting, "dgvLocation").Rows
+            r.Cells(0).Value = True
+        Next
+        Session.Find(Of Button)(setting, "btnSave").PerformClick()
+        Assert.Equal(DialogResult.OK, setting.DialogResult)
+        Assert.Equal("45|2", Scalar("select lostday||'|'||printrecievetype from lib_location where locationid=1"))
+        Assert.Equal(Scalar("select count(*) from lib_location where locationid<>99 and locationstatus='1'"), Scalar("select count(*) from lib_returnpolicy where locationid=1"))
+        Dim form = Open("mnuPOCirSetting")
+        Dim row = Session.Find(Of DataGridView)(form, "dgvSetting").Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Tag) = "1")
+        Assert.Equal("45", row.Cells("colLostDay").Value)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M09_AMailTemplateKeepsItsLineBreaks()
+        Dim mail As New PolicyManagement.FrmAddEmail("2")
+        mail.Show()
+        Session.Find(Of TextBox)(mail, "txtSubject").Text = "Overdue"
+        Session.Find(Of RichTextBox)(mail, "txtbody").Text = "Dear patron," & vbCrLf & "please return"
+        Session.Find(Of Button)(mail, "btnSave").PerformClick()
+        Assert.Equal(DialogResult.OK, mail.DialogResult)
+        Assert.Equal("Dear patron,<br>please return", Scalar("select body from lib_sendmail where mailid=2"))
+        Dim form = Open("mnuPOCirEmail")
+        Assert.Contains(Session.Find(Of DataGridView)(form, "dgvEmail").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells(3).Value) = "Overdue")
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M13_ASip2MessageIsChangedInTheChosenLanguage()
+        Dim form = Open("mnuPOCirSip2")
+        Dim language = CType(Item(form, "tscLanguage"), ToolStripComboBox)
+        language.SelectedItem = "English"
+        Dim grid = Session.Find(Of DataGridView)(form, "dgvMessage")
+        Assert.Contains(grid.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells(0).Value) = "checkoutok")
+        Dim edit As New PolicyManagement.FrmEditSIP2Msg With {.Language = "English", .MessageID = "checkoutok"}
+        edit.Show()
+        Session.Find(Of TextBox)(edit, "tbxNewMsg").Text = "Enjoy your book"
+        Session.Find(Of Button)(edit, "btnOK").PerformClick()
+        Assert.Equal("Enjoy your book|ยืมเรียบร้อย", Scalar("select max(case when langcode='000' then checkoutok end)||'|'||max(case when langcode='001' then checkoutok end) from lib_sip2msg"))
+        form.Close()
+    End Sub
 End Class
