@@ -285,6 +285,7 @@ Partial Class FrmDash
         Me.dbvIncompleteType.AllowUserToDeleteRows = False
         Me.dbvIncompleteType.AllowUserToResizeColumns = False
         Me.dbvIncompleteType.AllowUserToResizeRows = False
+        Me.dbvIncompleteType.ReadOnly = True
         DataGridViewCellStyle24.BackColor = System.Drawing.Color.White
         Me.dbvIncompleteType.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle24
         Me.dbvIncompleteType.BackgroundColor = System.Drawing.Color.White

@@ -10,8 +10,10 @@ Partial Public Class FrmWorksheet
 #Region "Type, tag, language and leader"
     ''' <summary>A new record takes its type from the combo (LoadAuthType lists Dt_AuthType in order); its main tags follow.</summary>
     Private Sub tscType_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles tscType.SelectedIndexChanged
-        If Not LoadCMBTag OrElse tscType.SelectedIndex < 0 Then Exit Sub
-        AuthorityTypeID = Dt_AuthType.Rows(tscType.SelectedIndex)("TYPEID").ToString
+        If Not LoadCMBTag OrElse AuthorityMode <> "new" OrElse tscType.SelectedIndex < 0 Then Exit Sub
+        Dim typeID As String = Dt_AuthType.Rows(tscType.SelectedIndex)("TYPEID").ToString
+        If typeID = AuthorityTypeID Then Exit Sub
+        AuthorityTypeID = typeID
         LoadDropDownTag(AuthorityTypeID)
         tscTag.SelectedItem = GetTagData(AuthorityTypeID, "0")
         tscTag.Enabled = AuthorityTypeID <> "0"
@@ -19,7 +21,7 @@ Partial Public Class FrmWorksheet
 
     ''' <summary>A new record takes its main (1XX) tag from the combo; the prompt leaves it unset.</summary>
     Private Sub tscTag_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles tscTag.SelectedIndexChanged
-        If Not LoadCMBTag OrElse tscTag.SelectedIndex < 0 Then Exit Sub
+        If Not LoadCMBTag OrElse AuthorityMode <> "new" OrElse tscTag.SelectedIndex < 0 Then Exit Sub
         Dim tag As String = Dt_AuthTag.Select("TAGID = '0' or TYPEID = '" & Replace(AuthorityTypeID, "'", "''") & "'")(tscTag.SelectedIndex)("TAGID").ToString
         AuthorityTag = If(tag = "0", "", tag)
     End Sub

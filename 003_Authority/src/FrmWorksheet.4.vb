@@ -55,6 +55,7 @@ Partial Public Class FrmWorksheet
             ' Keeps the language code as loaded from the database.
             AuthorityLangCodeBefore = AuthorityLang
             tscType.SelectedItem = GetTypeData(AuthorityTypeID)
+            LoadDropDownTag(AuthorityTypeID)
             tscTag.SelectedItem = GetTagData(AuthorityTypeID, AuthorityTag)
             AuthoritySeeAlsoStatus = dt.Rows(0)("SEEALSOSTATUS").ToString()
             AuthorityLinkLang = dt.Rows(0)("LINKLANGSTATUS").ToString()

@@ -275,6 +275,7 @@ Partial Public Class FrmWorksheet
             AuthorityTypeID = dtLink.Rows(0).Item("authtype").ToString
             AuthorityTag = dtLink.Rows(0).Item("authtag").ToString
             tscType.SelectedItem = GetTypeData(AuthorityTypeID)
+            LoadDropDownTag(AuthorityTypeID)
             tscTag.SelectedItem = GetTagData(AuthorityTypeID, AuthorityTag)
         Else
             strError = getMessage("ไม่พบการกำหนดค่าประเภทระเบียนและเขตข้อมูลหลัก")
