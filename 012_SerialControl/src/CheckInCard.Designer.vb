@@ -37,7 +37,7 @@ Partial Class CheckInCard
             Tuple.Create("ทวงซ้ำทุก (วัน)", CType(Me.nudReclaim, System.Windows.Forms.Control)),
             Tuple.Create("ทวงได้สูงสุด (ครั้ง)", CType(Me.nudMaxClaim, System.Windows.Forms.Control)),
             Tuple.Create("จำนวนฉบับต่อเล่มเย็บ", CType(Me.nudUnitBind, System.Windows.Forms.Control)),
-            Tuple.Create("ส่งเย็บเล่มหลังรับครบ (วัน)", CType(Me.nudBindDelay, System.Windows.Forms.Control)),
+            Tuple.Create("ส่งเย็บเมื่อรับฉบับกลุ่มถัดไปแล้ว (ฉบับ)", CType(Me.nudBindDelay, System.Windows.Forms.Control)),
             Tuple.Create("", CType(Me.btnGenerate, System.Windows.Forms.Control))}
         Me.tlpCard.RowCount = rows.Count + 1
         For i As Integer = 0 To rows.Count - 1

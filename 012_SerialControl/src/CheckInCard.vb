@@ -38,7 +38,7 @@ Public Class CheckInCard
         nudReclaim.Value = Clamp(hd.ReclaimIntervel, 15, nudReclaim)
         nudMaxClaim.Value = Clamp(hd.MaximumClaim, 3, nudMaxClaim)
         nudUnitBind.Value = Clamp(hd.UnitBind, 12, nudUnitBind)
-        nudBindDelay.Value = Clamp(hd.Binddelay, 30, nudBindDelay)
+        nudBindDelay.Value = Clamp(hd.Binddelay, 1, nudBindDelay)
         FillStart(hd)
         btnGenerate.Enabled = cmbLine.Items.Count > 0
         If cmbLine.Items.Count = 0 Then lblPattern.Text = MessageLanguage.getMessage([GetType], "ยังไม่มีรูปแบบการออกวารสาร (853) ในระเบียน Holdings")

@@ -2074,6 +2074,8 @@ Public Class SRLFunction
                         Next
                         tbl = Nothing
                         ServDS.Tables.Remove("MinMaxChk")
+                        ' The volume is not back from the bindery yet, so it has no receive date; the
+                        ' binding list and the dashboard count the volumes without one.
                         strSQL = "insert into LIB_SRLCHECKIN(CHECKINID, ITEMID, EXPECTDATE, ISSUETYPE, CHECKSTATUS, HOLDINGID, "
                         strSQL &= "IDXFINISHSTATUS, TAGLINE, ENUMLEV1, ENUMLEV2, ENUMLEV3, "
                         strSQL &= "ENUMLEV4, ENUMLEV5, ENUMLEV6, ENUMALT1, ENUMALT2, PREVSTATUSDATE, "
@@ -2090,7 +2092,7 @@ Public Class SRLFunction
                                           "Lev1", Lev(0), "Lev2", Lev(1), "Lev3", Lev(2), _
                                           "Lev4", Lev(3), "Lev5", Lev(4), "Lev6", Lev(5), _
                                           "Chro1", Chro(0), "Chro2", Chro(1), "Chro3", Chro(2), "Chro4", Chro(3), _
-                                          "BindID", bid, "GroupBind", i, "OrderNo", order, "ReceiveDate", redate)
+                                          "BindID", bid, "GroupBind", i, "OrderNo", order, "ReceiveDate", "")
                         Comm.ExecuteNonQuery()
                         data.CloseConn()
                     End If

@@ -167,7 +167,7 @@ Partial Public Class UscMARCHoldEditor
             End If
             Dim hid As String = Fc.genHoldID
             db.Execute("insert into lib_srlmarcholding(holdingid, bibid, leader, vdid, locationid, indexingflag, numofyear, unitofbind, binddelay, claimintervel, reclaimintervel, maximumclaim, editmanualflag, delflag) " &
-                       "values(:holdingid, :bibid, :leader, :vdid, :locationid, '1', 1, 12, 30, 30, 15, 3, 0, 0)",
+                       "values(:holdingid, :bibid, :leader, :vdid, :locationid, '1', 1, 12, 1, 30, 15, 3, 0, 0)",
                        New SQLParam(":holdingid", hid), New SQLParam(":bibid", _bibID), New SQLParam(":leader", txtLeader.Text),
                        New SQLParam(":vdid", If(cmbVendor.SelectedValue Is Nothing, "", cmbVendor.SelectedValue.ToString)), New SQLParam(":locationid", loc))
             If db.GetError <> "" Then

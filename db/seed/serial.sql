@@ -161,3 +161,23 @@ insert into lib_srlcheckin (checkinid, holdingid, itemid, expectdate, receivedat
  (11, 'h00000001', '', '25671115', '', '', 26, 28, 43, 2, '12', '11', '0', '0', '0', '0', '0', '0', '2024', '11', '0', '0', '0', '', 2, 11),
  (12, 'h00000001', '', '25671215', '', '', 26, 28, 43, 2, '12', '12', '0', '0', '0', '0', '0', '0', '2024', '12', '0', '0', '0', '', 2, 12);
 insert into lib_srlcheckinitem (checkinid, itemid, jmarcid) values (1, '', ''), (2, '', ''), (3, '', '');
+-- A quarterly journal at the central library, bound two issues to a volume as soon as both are in
+-- and not indexed: its first quarter of 2567 is received, the second awaited.
+insert into lib_bibinfo (bibid, title, author, lang, bibstatusid, mattypeid, publisher, pubbeyear) values
+ ('7003', 'วารสารวิทยาศาสตร์ไทย', 'สมาคมวิทยาศาสตร์แห่งประเทศไทย', 'tha', 1, 2, 'สมาคมวิทยาศาสตร์แห่งประเทศไทย', 2530);
+insert into lib_bibisbn (bibid, isbnissn, normalisbnissn, tagid) values ('7003', '0857-7099', '08577099', '022');
+insert into lib_srlmarcholding (holdingid, bibid, leader, vdid, locationid, indexingflag, numofyear, unitofbind, binddelay,
+  claimintervel, reclaimintervel, maximumclaim, editmanualflag, delflag, freqid, enumlev1, enumlev2, enumlev3, enumlev4, enumlev5, enumlev6,
+  chrolev1, chrolev2, chrolev3, chrolev4, expectdate, startpur, enum1datatype, enum2datatype)
+ values ('h00000003', '7003', '00000ny   2200000   4500', 1, 1, '0', 1, 2, 0, 30, 15, 3, 0, 0, 'q', '40', '1', '0', '0', '0', '0',
+  '2567', '0', '0', '0', '25670101', '25670101,101', 1, 1);
+insert into lib_srltaglist (holdingid, tagid, indicator1, indicator2, subfield, linenumber) values
+ ('h00000003', '008', '', '', concat('6701014q    0   4001uutha0670101', chr(30)), 1),
+ ('h00000003', '853', '2', '0', concat(chr(31), '81 ', chr(31), 'aปีที่ ', chr(31), 'bฉบับที่ ', chr(31), 'u4 ', chr(31), 'vr ', chr(31), 'i(year) ', chr(31), 'wq', chr(30)), 2);
+insert into lib_srlcheckin (checkinid, holdingid, itemid, expectdate, receivedate, prevstatusdate, issuetype, checkstatus, idxfinishstatus, tagline,
+  enumlev1, enumlev2, enumlev3, enumlev4, enumlev5, enumlev6, enumalt1, enumalt2, chrolev1, chrolev2, chrolev3, chrolev4, chroalt, note, groupbind, orderno) values
+ (101, 'h00000003', '', '25670101', '25670105', '28,25670101', 26, 29, 56, 2, '40', '1', '0', '0', '0', '0', '0', '0', '2567', '0', '0', '0', '0', '', 1, 1),
+ (102, 'h00000003', '', '25670401', '', '', 26, 28, 56, 2, '40', '2', '0', '0', '0', '0', '0', '0', '2567', '0', '0', '0', '0', '', 1, 2),
+ (103, 'h00000003', '', '25670701', '', '', 26, 28, 56, 2, '40', '3', '0', '0', '0', '0', '0', '0', '2567', '0', '0', '0', '0', '', 2, 3),
+ (104, 'h00000003', '', '25671001', '', '', 26, 28, 56, 2, '40', '4', '0', '0', '0', '0', '0', '0', '2567', '0', '0', '0', '0', '', 2, 4);
+insert into lib_srlcheckinitem (checkinid, itemid, jmarcid) values (101, '', '');

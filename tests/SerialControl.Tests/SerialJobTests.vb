@@ -142,4 +142,31 @@ Public Class SerialJobTests
         Assert.Contains(found.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ColKey").Value).Contains("นิสัยการอ่านของนักศึกษา"))
         index.Close()
     End Sub
+
+    ''' <summary>
+    ''' E04: receiving the second quarter completes a two-issue volume, which waits in the binding
+    ''' list until it is sent to the bindery with a vendor, then shows among the sent volumes.
+    ''' </summary>
+    <Fact>
+    Public Sub ACompleteVolumeIsListedForBindingAndSent()
+        WithInput("0857-7099", Sub() Session.Answering("Yes", Sub() Session.OpenFromMenu(menu, "ChnodeQuickCk")))
+        Assert.Equal("48", Scalar("select checkstatus from lib_srlcheckin where checkinid=102"))
+        Dim bind As String = Scalar("select bindid from lib_srlcheckin where checkinid=102")
+        Dim binding = Session.OpenFromMenu(menu, "ChnodeBinding")
+        Dim waiting = Session.Find(Of DataGridView)(binding, "DtgBindlist")
+        Dim row = waiting.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColBidID").Value) = bind)
+        row.Cells("ColBindChk").Value = True
+        WithDialog(Of SerialControl.FrmBindData)(Sub(d)
+                                                      Session.Find(Of ComboBox)(d, "cmbbvd").SelectedIndex = 1
+                                                      Session.Answering("Yes", Sub()
+                                                                                   Session.Raise(d, "BntSave_Click", Nothing, EventArgs.Empty)
+                                                                                   d.Close()
+                                                                               End Sub)
+                                                  End Sub, Sub() Session.Answering("OK", Sub() Session.Raise(binding, "BntSent_Click", Nothing, EventArgs.Empty)))
+        Assert.Equal("1", Scalar("select bvdid from lib_srlbinding where bindid=:b", New SQLParam(":b", bind)))
+        Assert.Equal("47", Scalar("select checkstatus from lib_srlcheckin where issuetype=50 and bindid=:b", New SQLParam(":b", bind)))
+        Session.Raise(binding, "bntfind_Click", Nothing, EventArgs.Empty)
+        Assert.Contains(Session.Find(Of DataGridView)(binding, "DtgSentLst").Rows.Cast(Of DataGridViewRow), Function(r) r.Cells.Cast(Of DataGridViewCell).Any(Function(c) CStr(c.Value) = "วารสารวิทยาศาสตร์ไทย"))
+        binding.Close()
+    End Sub
 End Class
