@@ -176,6 +176,8 @@ Public NotInheritable Class FrmCirMonitor
         ' no rows, which empties the grid.
         Dim result As KeyValuePair(Of Date, DataTable) = e.Result
         BindingSource1.DataSource = result.Value
+        ' Mono's grid reads a binding source's new list only when it is bound again.
+        dgvLoc.DataSource = Nothing : dgvLoc.DataSource = BindingSource1
 
         Dim second As Integer = DateDiff(DateInterval.Second, result.Key, Now)
         ' Test mode pretends every call took 3 seconds, so replayed windows follow each other
@@ -256,6 +258,8 @@ Public NotInheritable Class FrmCirMonitor
 
         Dim result As KeyValuePair(Of Date, DataTable) = e.Result
         BindingSource2.DataSource = result.Value
+        ' Mono's grid reads a binding source's new list only when it is bound again.
+        dgvZone.DataSource = Nothing : dgvZone.DataSource = BindingSource2
 
         Dim second As Integer = DateDiff(DateInterval.Second, result.Key, Now)
         If My.Settings.CirMonitorTest Then
@@ -353,6 +357,8 @@ Public NotInheritable Class FrmCirMonitor
 
         Dim result As KeyValuePair(Of Date, DataTable) = e.Result
         BindingSource3.DataSource = result.Value
+        ' Mono's grid reads a binding source's new list only when it is bound again.
+        dgvClient.DataSource = Nothing : dgvClient.DataSource = BindingSource3
 
         Dim second As Integer = DateDiff(DateInterval.Second, result.Key, Now)
         If My.Settings.CirMonitorTest Then

@@ -36,7 +36,8 @@ Public NotInheritable Class FrmFileUpload
         Dim result As String = New FileOperator().GetAllItem(CStr(cmbGroup.SelectedValue), folder, RetrieveType.filename, SolrFilter.Begin)
         Dim items() As String = result.Split("?"c)
         If items(0) <> "Success" Then
-            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "00", formID, 2, "1") & vbCrLf & result, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            ' A group nothing was uploaded to yet has no folder on the server: its list stays empty.
+            lblPath.Text &= "  (" & result & ")"
             Return
         End If
         For Each item As String In items.Skip(1)

@@ -112,4 +112,85 @@ Public Class AdminJobTests
         Assert.Equal(Text.Encoding.UTF8.GetByteCount(written), CInt(written.Substring(0, 5)))
         form.Close()
     End Sub
+
+    <Fact>
+    Public Sub UsersOnlineListsWhoIsSignedInAndNotSignedOff()
+        Dim client As String = Scalar("select nvl(max(clientid),0)+1 from lib_client")
+        db.Execute("insert into lib_client(clientid, mcaddress, computername, locationid, status) values(:id, 'AA-00', :pc, 1, 1)",
+                   New SQLParam(":id", client), New SQLParam(":pc", "PC-ONLINE-" & client))
+        Dim online As String = Scalar("select nvl(max(useronlineid),0)+1 from lib_useronline")
+        db.Execute("insert into lib_useronline(useronlineid, officerid, clientid, ipaddress) values(:id, :officer, :client, '10.1.1.1')",
+                   New SQLParam(":id", online), New SQLParam(":officer", BelsaVik.Member.Users.UserID), New SQLParam(":client", client))
+        db.Execute("insert into lib_useronline(useronlineid, officerid, clientid, ipaddress, logoffdate) values(:id, :officer, :client, '10.1.1.2', '25690101')",
+                   New SQLParam(":id", (CInt(online) + 1).ToString), New SQLParam(":officer", BelsaVik.Member.Users.UserID), New SQLParam(":client", client))
+        Dim form = Session.OpenFromMenu(menu, "nodeUser")
+        Dim grid = Session.Find(Of DataGridView)(form, "dgvOnline")
+        Session.WaitFor(Function() grid.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells(2).Value) = "PC-ONLINE-" & client))
+        Dim ips = grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) CStr(r.Cells(2).Value) = "PC-ONLINE-" & client).Select(Function(r) CStr(r.Cells(1).Value))
+        Assert.Equal({"10.1.1.1"}, ips)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub UploadedFilesAreListedAndDeleted()
+        Dim name As String = "upload" & Guid.NewGuid.ToString("N").Substring(0, 6) & ".txt"
+        Dim local As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(local, "uploaded")
+        Dim done As New Threading.ManualResetEvent(False)
+        Dim uploader As New BelsaVik.FileUploader
+        AddHandler uploader.UploadFileCompleted, Sub(ok As Boolean, message As String) done.Set()
+        uploader.StartUpload(New BelsaVik.FileUploader.UploadTarget("ftp://127.0.0.1/Medias", local, "", name))
+        Session.WaitFor(Function() done.WaitOne(0))
+        Dim form = Session.OpenFromMenu(menu, "nodeFileUpload")
+        Dim groups = Session.Find(Of ComboBox)(form, "cmbGroup")
+        groups.SelectedIndex = groups.FindStringExact("Medias")
+        Dim grid = Session.Find(Of DataGridView)(form, "dgvFile")
+        Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColName").Value) = name)
+        Session.Answering("Yes", Sub() Session.Raise(form, "dgvFile_CellClick", grid, New DataGridViewCellEventArgs(grid.Columns("ColDelete").Index, row.Index)))
+        Assert.DoesNotContain(name, New BelsaVik.FileOperator().GetAllFile("ftp://127.0.0.1/Medias", "", BelsaVik.RetrieveType.filename, BelsaVik.SolrFilter.Begin))
+        Assert.DoesNotContain(grid.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ColName").Value) = name)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub LinksAreCheckedAgainstTheirServers()
+        Dim bib As String = "b" & (CInt(Scalar("select nvl(max(to_number(substr(bibid,2))),0) from lib_bibinfo where bibid like 'b%'")) + 1).ToString("00000000")
+        Dim good As String = Scalar("select download from lib_fileurl where groupname='Medias'")
+        db.Execute("insert into lib_bibdirdf(bibid, tagid, indicator1, indicator2, subfield, linenumber) values(:b, '856', '4', '0', :s, 1)",
+                   New SQLParam(":b", bib), New SQLParam(":s", ChrW(31) & "u" & good & "/"))
+        db.Execute("insert into lib_bibdirdf(bibid, tagid, indicator1, indicator2, subfield, linenumber) values(:b, '856', '4', '0', :s, 2)",
+                   New SQLParam(":b", bib), New SQLParam(":s", ChrW(31) & "uhttp://127.0.0.1:9/none"))
+        Dim form = Session.OpenFromMenu(menu, "nodeElecLink")
+        Dim grid = Session.Find(Of DataGridView)(form, "dgvLink")
+        Session.Raise(form, "btnCheck_Click", Nothing, EventArgs.Empty)
+        Session.WaitFor(Function() Session.Find(Of Button)(form, "btnCheck").Enabled)
+        Dim status = grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) CStr(r.Cells("ColBibID").Value) = bib).Select(Function(r) CStr(r.Cells("ColStatus").Value)).ToList
+        Assert.Equal("OK", status(0))
+        Assert.NotEqual("OK", status(1))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ServerStatusShowsTheMonitorPage()
+        Dim form = Session.OpenFromMenu(menu, "nodeServer")
+        Dim browser = form.Controls.Find("wbsMonitor", True).OfType(Of WebBrowser).Single
+        Session.WaitFor(Function() browser.Url IsNot Nothing)
+        Assert.Equal(Scalar("select url from lib_fileurl where groupname='Monitor'"), browser.Url.ToString)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TheMonitorCountsTheCheckoutsOfTheLastWindowPerLocation()
+        Dim vtc As String = Scalar("select nvl(max(vtcid),0)+1 from lib_virtualclient")
+        db.Execute("insert into lib_virtualclient(vtcid, clientid, vtczoneid, vtcstatus) values(:v, null, 1, 1)", New SQLParam(":v", vtc))
+        Dim now() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" "c)
+        For i As Integer = 1 To 2
+            db.Execute("insert into lib_circulation(cirid, itemid, checkoutdate, checkouttime, vtcidcheckout) values(lib_circulation_seq.nextval, 'MON', :d, :t, :v)",
+                       New SQLParam(":d", now(0)), New SQLParam(":t", now(1)), New SQLParam(":v", vtc))
+        Next
+        Dim form = Session.OpenFromMenu(menu, "nodeCirMonitor")
+        Dim grid = Session.Find(Of DataGridView)(form, "dgvLoc")
+        Session.WaitFor(Function() grid.Rows.Cast(Of DataGridViewRow).Any(Function(r) CInt(r.Cells("ColLocTotal").Value) >= 2))
+        form.Close()
+    End Sub
 End Class
