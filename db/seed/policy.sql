@@ -16,3 +16,11 @@ insert into lib_sip2lang (code, language) values ('000', 'English');
 insert into lib_sip2lang (code, language) values ('001', 'Thai');
 insert into lib_sip2msg (langcode, checkoutok, checkinok, renewok, patronblocked, itemnotfound) values ('000', 'Item checked out', 'Item checked in', 'Item renewed', 'Please contact the library staff', 'Item not found');
 insert into lib_sip2msg (langcode, checkoutok, checkinok, renewok, patronblocked, itemnotfound) values ('001', 'ยืมเรียบร้อย', 'คืนเรียบร้อย', 'ยืมต่อเรียบร้อย', 'กรุณาติดต่อเจ้าหน้าที่', 'ไม่พบรายการ');
+-- Document-delivery fee kinds besides Circulation's per-item one (M12 switches between them).
+insert into lib_ddcosttype (ddcosttypeid, ddcosttype, ddcosttyperate, ddcosttypeactive) values (0, 'ไม่คิดค่าบริการ', 0, 0);
+insert into lib_ddcosttype (ddcosttypeid, ddcosttype, ddcosttyperate, ddcosttypeactive) values (2, 'ต่อครั้ง', 0, 0);
+-- The receipt kinds of Patron's deposit receipts (cirfintypeid 3-5 of lib_cirinvdtemplate), so the
+-- receipt-template list (M11), which joins each template to its kind, shows them.
+insert into lib_cirfintype (cirfintypeid, cirfintypename) select 3, 'เติมเงิน' from dual where not exists (select 1 from lib_cirfintype where cirfintypeid = 3);
+insert into lib_cirfintype (cirfintypeid, cirfintypename) select 4, 'คืนเงิน' from dual where not exists (select 1 from lib_cirfintype where cirfintypeid = 4);
+insert into lib_cirfintype (cirfintypeid, cirfintypename) select 5, 'ยกเลิกรายการ' from dual where not exists (select 1 from lib_cirfintype where cirfintypeid = 5);
