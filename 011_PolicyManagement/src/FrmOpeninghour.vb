@@ -662,16 +662,16 @@ Public Class FrmOpeninghour
 
                 ' Only the time of day matters when saving. The date part is today's date, built
                 ' and parsed in the current culture.
-                dtptimeopen.Value = (Now.Date).ToShortDateString & " " & to_LongTime(dr("timeopen").ToString)
-                dtptimeclose.Value = (Now.Date).ToShortDateString & " " & to_LongTime(dr("timeclose").ToString)
+                dtptimeopen.Value = (Now.Date).ToShortDateString & " " & BelsaVik.Dates.DateTime.to_LongTime(dr("timeopen").ToString)
+                dtptimeclose.Value = (Now.Date).ToShortDateString & " " & BelsaVik.Dates.DateTime.to_LongTime(dr("timeclose").ToString)
 
-                dtpOpenReserveCheckout.Value = (Now.Date).ToShortDateString & " " & to_LongTime(dr("timeopenrcheckout").ToString)
-                dtpCloseReserveCheckout.Value = (Now.Date).ToShortDateString & " " & to_LongTime(dr("timeclosercheckout").ToString)
+                dtpOpenReserveCheckout.Value = (Now.Date).ToShortDateString & " " & BelsaVik.Dates.DateTime.to_LongTime(dr("timeopenrcheckout").ToString)
+                dtpCloseReserveCheckout.Value = (Now.Date).ToShortDateString & " " & BelsaVik.Dates.DateTime.to_LongTime(dr("timeclosercheckout").ToString)
 
-                dtpOpenReserveCheckin.Value = (Now.Date).ToShortDateString & " " & to_LongTime(dr("timeopenrcheckin").ToString)
-                dtpCloseReserveCheckin.Value = (Now.Date).ToShortDateString & " " & to_LongTime(dr("timeclosercheckin").ToString)
+                dtpOpenReserveCheckin.Value = (Now.Date).ToShortDateString & " " & BelsaVik.Dates.DateTime.to_LongTime(dr("timeopenrcheckin").ToString)
+                dtpCloseReserveCheckin.Value = (Now.Date).ToShortDateString & " " & BelsaVik.Dates.DateTime.to_LongTime(dr("timeclosercheckin").ToString)
 
-                dtpJustReturnclose.Value = (Now.Date).ToShortDateString & " " & to_LongTime(dr("justreturnedclose").ToString)
+                dtpJustReturnclose.Value = (Now.Date).ToShortDateString & " " & BelsaVik.Dates.DateTime.to_LongTime(dr("justreturnedclose").ToString)
 
                 If Not IsDBNull(dr("justreturnedhour")) Then
                     txtJustReturnHour.Text = dr("justreturnedhour").ToString

@@ -77,7 +77,7 @@ Public Class FrmPOCardTemplate
                 ' Image 0 is MemCard.png and 1 is SetDefaultMemCard.png. Any isdefault value other
                 ' than "0" gets the default icon.
                 Dim lvi As New ListViewItem(adr("cardname").ToString(), If(adr("isdefault").ToString() = "0", 0, 1))
-                lvi.SubItems.Add(to_ShortDate(adr("createdate").ToString()))
+                lvi.SubItems.Add(BelsaVik.Dates.DateTime.to_ShortDate(adr("createdate").ToString()))
                 ' The sub-item order is read by index elsewhere: 0 name, 1 create date, 2 cardid,
                 ' 3 type name, 4 last update, 5 isdefault, 6 cardtypeid. Inserting or reordering
                 ' columns here breaks edit, delete, copy, default, rename and the detail panel.
@@ -125,7 +125,7 @@ Public Class FrmPOCardTemplate
 
         ' The server time is split at the space into a date part and a time part for actdate and
         ' acttime. It is taken before the connection opens.
-        Dim actdtm() As String = GetServerDateTime("yyyyMMdd hhmmss", True).Split(" "c)
+        Dim actdtm() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" "c)
 
         Dim db As New DbExecute
         With db
@@ -254,7 +254,7 @@ Public Class FrmPOCardTemplate
         ElseIf result > "0" Then
             MessageBox.Show(getMessage("ชื่อ template ""{0}"" มีอยู่แล้วไม่สามารถซ้ำได้", cardname), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Else
-            Dim actdtm() As String = GetServerDateTime("yyyyMMdd hhmmss", True).Split(" "c)
+            Dim actdtm() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" "c)
             With db
                 If .OpenConn(Nothing) Then
                     Dim oraCmd As OracleCommand = db.Conn.CreateCommand
@@ -329,7 +329,7 @@ Public Class FrmPOCardTemplate
             If lvi.SubItems(4).Text <> "" Then
                 ' Splits the 14-character lastupdate string: the first 8 characters are the date
                 ' and the rest is the time.
-                lblUpdate.Text = to_ShortDate(lvi.SubItems(4).Text.Substring(0, 8)) & " " & to_LongTime(lvi.SubItems(4).Text.Substring(8))
+                lblUpdate.Text = BelsaVik.Dates.DateTime.to_ShortDate(lvi.SubItems(4).Text.Substring(0, 8)) & " " & BelsaVik.Dates.DateTime.to_LongTime(lvi.SubItems(4).Text.Substring(8))
             End If
 
             strSQL = "select template from lib_ptcardtemplate where cardid = :cardid"

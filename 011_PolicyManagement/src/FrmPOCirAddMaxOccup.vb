@@ -18,7 +18,7 @@ Public Class FrmPOCirAddMaxOccup
     Dim _getLocationid As String
     Dim _getItemclassid As String = ""
     Dim _getPttypeid As String = ""
-    Dim serverDate As String = GetServerDateTime("yyyyMMdd", True)
+    Dim serverDate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True)
 
 
     ''' <summary>
@@ -535,7 +535,7 @@ Public Class FrmPOCirAddMaxOccup
 
     Private Function UpdateMaxocc() As Boolean
         Dim result As Boolean = True
-        Dim servertime() As String = GetServerDateTime("yyyyMMdd hh24miss", True).Split(" ")
+        Dim servertime() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" ")
         Dim locationid As String = ""
         Dim pttypeid As String = ""
         Dim itemclassid As String = ""

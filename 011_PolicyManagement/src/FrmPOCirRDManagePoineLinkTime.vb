@@ -44,7 +44,7 @@ Public Class FrmPOCirRDManagePoineLinkTime
             Next
 
             DgvPLTime.Rows.Add(dayofweek, day, Timestr, imgDel)
-            DTP.Value = Date.Parse(String.Format("{0} {1}", to_ShortDate("25630101"), to_LongTime("000000")))
+            DTP.Value = Date.Parse(String.Format("{0} {1}", BelsaVik.Dates.DateTime.to_ShortDate("25630101"), BelsaVik.Dates.DateTime.to_LongTime("000000")))
             ' Ok is enabled only while the grid has rows, so a save always writes at least one
             ' entry.
             If DgvPLTime.Rows.Count <> 0 Then
