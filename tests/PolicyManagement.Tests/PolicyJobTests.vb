@@ -253,4 +253,58 @@ Public Class PolicyJobTests
         Assert.Equal("Enjoy your book|ยืมเรียบร้อย", Scalar("select max(case when langcode='000' then checkoutok end)||'|'||max(case when langcode='001' then checkoutok end) from lib_sip2msg"))
         form.Close()
     End Sub
+
+    <Fact>
+    Public Sub M10_ADepositByPercentStoresTheRate()
+        Dim form = Open("mnuPOCirDeposit")
+        Session.Find(Of RadioButton)(form, "rbtType1").Checked = True
+        Session.Find(Of TextBox)(form, "txtrate").Text = "20"
+        Session.Answering("OK", Sub() Session.Raise(form, "btnSave_Click", Nothing, EventArgs.Empty))
+        Assert.Equal("1|20", Scalar("select max(case when upper(key)='INSURETYPE' then value end)||'|'||max(case when upper(key)='INSUREPERCENT' then value end) from lib_parameter"))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M11_AReceiptTemplateKeepsItsPaperWidth()
+        Dim form = Open("mnuPOCirReciept")
+        Dim list = Session.Find(Of ListView)(form, "lsvtemplate")
+        Assert.NotEmpty(list.Items)
+        Dim id = list.Items(0).SubItems(1).Text
+        form.Close()
+        Dim invoice As New PolicyManagement.FrmInvoice(BelsaVik.OpenMode.EditMode, id)
+        Session.Answering("OK", Sub() invoice.Show())
+        Session.Find(Of TextBox)(invoice, "txtSlipWidth").Text = "8"
+        Session.Answering("OK", Sub() Session.Find(Of Button)(invoice, "btnSavePaperSize").PerformClick())
+        Assert.Equal(302, CInt(Val(Scalar("select papersize from lib_cirinvdtemplate where cirinvdtempid=:id", New SQLParam(":id", id)))))
+        invoice.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M12_OnlyTheChosenDeliveryFeeIsActive()
+        Dim form = Open("mnuDDPolicy")
+        Session.Find(Of TabControl)(form, "TabControl1").SelectedTab = Session.Find(Of TabPage)(form, "tpFee")
+        Session.Find(Of RadioButton)(form, "rbtPerTime").Checked = True
+        Session.Find(Of TextBox)(form, "txtBPertime").Text = "0"
+        Assert.Single(Session.Answering("OK", Sub() Session.Find(Of Button)(form, "btnSaveDDFee").PerformClick()))
+        Session.Find(Of TextBox)(form, "txtBPertime").Text = "15"
+        Session.Answering("OK", Sub() Session.Find(Of Button)(form, "btnSaveDDFee").PerformClick())
+        Assert.Equal("2:15", Scalar("select listagg(ddcosttypeid||':'||ddcosttyperate, ',') within group (order by ddcosttypeid) from lib_ddcosttype where ddcosttypeactive=1"))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M14_ADeliveryPointNameIsTakenOnce()
+        Dim name As String = "Point " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        For Each expected In {DialogResult.OK, DialogResult.None}
+            Dim point As New PolicyManagement.FrmPOCirRDManagePoint(1)
+            point.Show()
+            Session.Find(Of TextBox)(point, "tbxName").Text = name
+            Session.Answering("OK", Sub() Session.Find(Of Button)(point, "btOk").PerformClick())
+            Assert.Equal(expected, point.DialogResult)
+            point.Close()
+        Next
+        Assert.Equal("1", Scalar("select count(*) from lib_nddpoint where pointname=:n and status=1", New SQLParam(":n", name)))
+        Dim form = Open("mnuPOrd")
+        form.Close()
+    End Sub
 End Class
