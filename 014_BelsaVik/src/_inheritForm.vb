@@ -22,6 +22,7 @@ Public Class _inheritForm
 
     Private _showVersion As Boolean = True
     Private _showPin As Boolean = True
+    Private _showTitlebar As Boolean = True
     Private dragStart As Point
 
     ''' <summary>The shortcut state of this form for the signed-in officer, set on load.</summary>
@@ -40,6 +41,17 @@ Public Class _inheritForm
         Set(value As Boolean)
             _showVersion = value
             lblVersion.Visible = value
+        End Set
+    End Property
+
+    ''' <summary>False hides the title bar, as for a form shown inside another form's tab.</summary>
+    Public Property ShowTitlebar As Boolean
+        Get
+            Return _showTitlebar
+        End Get
+        Set(value As Boolean)
+            _showTitlebar = value
+            pnlTitle.Visible = value
         End Set
     End Property
 
@@ -130,7 +142,7 @@ Public Class _inheritForm
     End Sub
 
     Protected Overrides Sub OnSizeChanged(e As EventArgs)
-        pnlTitle.Visible = Not (IsMdiChild AndAlso WindowState = FormWindowState.Maximized)
+        pnlTitle.Visible = _showTitlebar AndAlso Not (IsMdiChild AndAlso WindowState = FormWindowState.Maximized)
         MyBase.OnSizeChanged(e)
     End Sub
 
