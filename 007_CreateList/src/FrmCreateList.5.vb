@@ -350,7 +350,7 @@ Partial Public NotInheritable Class FrmCreateList
                 Dim IMPLEMENT As Boolean = GetType(ItfMarcEditor).IsAssignableFrom(TYP)
                 If IMPLEMENT = True Then
                     Dim frm As ItfMarcEditor = Activator.CreateInstance(TYP)
-                    Dim _form As Form = frm.getForm(dgvRecord.CurrentRow.Cells(1).Value, OpenBibMode.edt_record)
+                    Dim _form As Form = frm.getForm(CStr(dgvRecord.CurrentRow.Cells(1).Value), OpenBibMode.edt_record)
                     _form.StartPosition = FormStartPosition.CenterParent
                     _form.ShowDialog()
                 Else

@@ -392,9 +392,4 @@ Partial Public NotInheritable Class FrmCreateList
 
 #End Region
 
-    Public Enum ListType As Integer
-        CreateList = 0
-        ReviewFile = 1
-    End Enum
-
 End Class

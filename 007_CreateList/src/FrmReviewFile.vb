@@ -171,7 +171,7 @@ Public NotInheritable Class FrmReviewFile
             If isfrm Then
                 Dim frm As BelsaVik.ItfPatronMember = CType(Activator.CreateInstance(t), BelsaVik.ItfPatronMember)
                 Try
-                    Dim _newfrm As Form = frm.getForm(openMode.Edit, , memberid)
+                    Dim _newfrm As Form = frm.getForm(openMode.Edit, "", memberid)
                     ' The grid is not reloaded after the editor closes, so the row keeps the
                     ' snapshot stored in the review file.
                     If _newfrm.ShowDialog = DialogResult.OK Then

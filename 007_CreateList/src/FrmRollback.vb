@@ -448,7 +448,7 @@ Public Class FrmRollback
         e.Result = dt
         ' Drops the character after "SUBFIELD_" so the update targets the SUBFIELD column. For
         ' example, "subfield_a" becomes "SUBFIELD". This value is used only by actions 10 to 17.
-        Dim gbfield As String = System.Text.RegularExpressions.Regex.Replace(objgb.gbtablefieldname, "(SUBFIELD_).", "SUBFIELD", Text.RegularExpressions.RegexOptions.IgnoreCase)
+        Dim gbfield As String = System.Text.RegularExpressions.Regex.Replace(objgb.gbtablefieldname, "(SUBFIELD_).", "SUBFIELD", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
         Dim rbSQL As String = ""
         Select Case CInt(objgb.gbaction)
             Case 6

@@ -7,4 +7,7 @@ Public Enum GlobalUpdateType
     Patron = 4                  ' Patron Level
     Authority = 6               ' Authority Level
     Journal_Index = 7           ' Journal Index
+    ' The names the subfield command uses for the same levels
+    Biblio = Bibliographic
+    SerialSpecial = Journal_Index
 End Enum

@@ -6,7 +6,7 @@ Public Class clsListDialog
     Private dtAllField As List(Of Field)
     Private dtAllCond As List(Of Cond)
 
-    Public Function getField(table() As String) As List(Of Field)
+    Public Function getField(ParamArray table() As String) As List(Of Field)
         Dim paramNames As New List(Of String)
         Dim params As New List(Of SQLParam)
         For i As Integer = 0 To table.Length - 1

@@ -88,7 +88,7 @@ Public Class ucCommandGeneral
         If txtFieldType.Text = "Fixed field" Then
             ' The fieldsql row is found by displayed name, and the first row with that name is
             ' used.
-            Dim dtResult As DataTable = getDataFromSQL(dtField.Select("listfieldname='" & cmbField.Text & "'")(0)("fieldsql").ToString)
+            Dim dtResult As DataTable = GlobalFunction.getDataFromSQL(dtField.Select("listfieldname='" & cmbField.Text & "'")(0)("fieldsql").ToString)
             Dim p As Point = Me.PointToScreen(txtValue1.Location)
             p.Y += txtValue1.Height
             ' The menu remembers which text box to fill, and cmsValue_ItemClicked reads it back.
