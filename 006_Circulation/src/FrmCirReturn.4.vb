@@ -80,7 +80,7 @@ Partial Public Class FrmCirReturn
 
             dgvItemHold.Rows.Clear()
             For Each dr As DataRow In dt.Rows
-                'ColHoldcheck,ColHoldtype,Colitemholditemid,ColHoldbarcode,ColHoldcallno,ColHoldtitle,ColHolditemclassname,ColHoldholddate,ColHoldstatus,ColHoldexpire,ColHolqueneno,btnEditHold,btnDelHold
+                'ColHoldcheck,ColHoldtype,Colitemholditemid,ColHoldbarcode,ColHoldcallno,ColHoldtitle,ColHolditemclassname,ColHoldholddate,ColHoldstatus,ColHoldexpire,ColHolqueneno
                 Dim expireholddate As String = "-"
                 ' A hold with no expiry date shows "-" and is not converted as a date.
                 If dr("expireholddate").ToString() <> "" Then
@@ -88,7 +88,7 @@ Partial Public Class FrmCirReturn
                 End If
                 dgvItemHold.Rows.Add(False, "", dr("Itemid").ToString(), dr("Barcode").ToString(), dr("Callno").ToString(),
                                      dr("title").ToString(), dr("Itemclassname").ToString() & "(" & dr("collectionname").ToString() & ")", CDate(Dates.DateTime.to_ShortDate(dr("Holddate").ToString())).ToString("dd MMM yyyy", Threading.Thread.CurrentThread.CurrentUICulture), _
-                                     dr("Holdstatusname").ToString(), expireholddate, dr("queueno").ToString, My.Resources.GridEdit16, My.Resources.GridDelete16)
+                                     dr("Holdstatusname").ToString(), expireholddate, dr("queueno").ToString)
 
             Next
 

@@ -551,4 +551,70 @@ Public Class CirJobTests
         Assert.Equal("0", Scalar("select count(*) from lib_cirwaitonshelf where itemid = '6001-3'"))
         shelf.Close()
     End Sub
+
+    ''' <summary>Checks the item in on the check-in screen; returns the fine charged on the loan.</summary>
+    Private Function FineOnCheckIn(barcode As String, cirid As String) As String
+        Dim form = Session.OpenFromMenu(menu, "mnuCheckIN")
+        Ask("OK", Sub() Enter(form, "txtbarcode", barcode))
+        form.Close()
+        Return Scalar("select nvl(sum(totalmoney), 0) from lib_cirtransac where cirid = :c", New SQLParam(":c", cirid))
+    End Function
+
+    <Fact>
+    Public Sub ADailyFineStopsAtItsCap()
+        Assert.Equal("100", FineOnCheckIn("CIR0002", Lend("6001-2", "1002", 50, -40)))
+        Assert.Equal("0", FineOnCheckIn("CIR0002", Lend("6001-2", "1002", 5, 0)))
+    End Sub
+
+    <Fact>
+    Public Sub AnHourlyLoanIsFinedForEachHourBegun()
+        Dim cirid = Lend("6002-2", "1001", 0, 0)
+        Dim due = Date.Now.AddMinutes(-90)
+        Dim th As New Globalization.CultureInfo("th-TH")
+        db.Execute("update lib_circulation set periodtype = '1', duedate = :d, duetime = :t, checkoutdate = :d2, checkouttime = :t2 where cirid = :c",
+                   New SQLParam(":d", due.ToString("yyyyMMdd", th)), New SQLParam(":t", due.ToString("HHmmss")),
+                   New SQLParam(":d2", due.AddHours(-3).ToString("yyyyMMdd", th)), New SQLParam(":t2", due.AddHours(-3).ToString("HHmmss")), New SQLParam(":c", cirid))
+        Assert.Equal("10", FineOnCheckIn("CIR0004", cirid))
+    End Sub
+
+    <Fact>
+    Public Sub RenewalStopsAtTheRenewLimit()
+        Lend("6001-1", "1001", 7, 0)
+        db.Execute("update lib_circulation set renew = 2 where itemid = '6001-1' and returndate is null")
+        Assert.Contains(RenewOnScreen("P1001", "CIR0001"), Function(m) m.Contains("ยืมต่อเกิน 2 ครั้ง"))
+        Assert.Equal(Day(0), Scalar("select duedate from lib_circulation where itemid = '6001-1' and returndate is null"))
+    End Sub
+
+    <Fact>
+    Public Sub AnExpiredPatronBorrowsNothing()
+        Reset("6001-1")
+        Dim form = Session.OpenFromMenu(menu, "mnuNormalCheckout")
+        Dim asked = Ask("No", Sub()
+                                  Enter(form, "txtPatroncode", "P1003")
+                                  Enter(form, "txtBarcode", "CIR0001")
+                              End Sub)
+        Assert.Contains(asked, Function(m) m.Contains("หมดอายุ"))
+        Assert.Equal("0", Scalar("select count(*) from lib_circulation where itemid = '6001-1' and returndate is null"))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub HoldsQueueInOrderAndMoveUpWhenOneIsCancelled()
+        Lend("6001-1", "1003", 3, 4)
+        Dim form = Session.OpenFromMenu(menu, "mnuHold")
+        For Each patron In {"P1001", "P1002"}
+            Ask("Yes", Sub()
+                           Enter(form, "txtPatroncode", patron)
+                           Enter(form, "txtBarcode", "CIR0001")
+                       End Sub)
+        Next
+        form.Close()
+        Assert.Equal("1 2", Scalar("select concat(max(case when userid = 1001 then queueno end), ' ', max(case when userid = 1002 then queueno end)) from lib_ciritemhold where itemid = '6001-1' and holdstatus = 0"))
+        Dim search = Session.OpenFromMenu(menu, "mnuSearchHold")
+        Enter(search, "txtSearch", "P1001")
+        Ctl(Of DataGridView)(search, "dgvHold").Rows(0).Cells("colCheck").Value = True
+        Ask("Yes", Sub() Raise(search, "tsbCancel_Click", Nothing, EventArgs.Empty))
+        search.Close()
+        Assert.Equal("1", Scalar("select queueno from lib_ciritemhold where itemid = '6001-1' and userid = 1002 and holdstatus = 0"))
+    End Sub
 End Class
