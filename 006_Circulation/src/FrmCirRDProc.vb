@@ -79,7 +79,7 @@ Public Class FrmCirRDProc
                 cbolocation.ComboBox.DataSource = dtlocation
                 cbolocation.ComboBox.ValueMember = "locationid"
                 cbolocation.ComboBox.DisplayMember = "locationnamethai"
-                cbolocation.ComboBox.SelectedValue = CInt(CurrentLocationid)
+                cbolocation.ComboBox.SelectedValue = CDec(CurrentLocationid)
             End If
             ' The id 0 row is appended after binding, so it appears at the end of the bound list.
             ' If GetRows returned Nothing, this line throws and the catch reports code 03.55.1.1.

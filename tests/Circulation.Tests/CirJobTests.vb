@@ -617,4 +617,20 @@ Public Class CirJobTests
         search.Close()
         Assert.Equal("1", Scalar("select queueno from lib_ciritemhold where itemid = '6001-1' and userid = 1002 and holdstatus = 0"))
     End Sub
+
+    <Fact>
+    Public Sub TheDueDateIsMovedWithAReason()
+        Dim cirid = Lend("6001-1", "1001", 2, 5)
+        Dim form = Session.OpenFromMenu(menu, "mnuNormalCheckout")
+        Ask("OK", Sub() Enter(form, "txtPatroncode", "P1001"))
+        Dim row = Ctl(Of DataGridView)(form, "dgvBorrow").Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColBorrowBarcode").Value) = "CIR0001")
+        row.Cells("colBorrowCheck").Value = True
+        AskWithDialog(Of Global.Circulation.FrmCirChangeDuedate)(Sub(f)
+                                                                     Ctl(Of MonthCalendar)(f, "MonthCalendar1").SelectionStart = Date.Today.AddDays(10)
+                                                                     Ctl(Of TextBox)(f, "txtnote").Text = "เดินทางไปต่างจังหวัด"
+                                                                     Raise(f, "btnSave_Click", Nothing, EventArgs.Empty)
+                                                                 End Sub, "Yes", Sub() Raise(form, "tsbEditDuedate_Click", Nothing, EventArgs.Empty))
+        Assert.Equal(Day(10), Scalar("select duedate from lib_circulation where cirid = :c", New SQLParam(":c", cirid)))
+        form.Close()
+    End Sub
 End Class
