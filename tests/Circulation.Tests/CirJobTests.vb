@@ -33,8 +33,8 @@ Public Class CirJobTests
     End Sub
 
     ''' <summary>Session.Answering; the messages go to the file CIR_TEST_LOG names, when set.</summary>
-    Private Shared Function Ask(answer As String, action As Action) As List(Of String)
-        Dim asked = Session.Answering(answer, action)
+    Private Shared Function Ask(answer As String, action As Action, Optional fileName As String = Nothing) As List(Of String)
+        Dim asked = Session.Answering(answer, action, fileName)
         Dim log = Environment.GetEnvironmentVariable("CIR_TEST_LOG")
         If log <> "" Then IO.File.AppendAllText(log, String.Join(vbLf & "----" & vbLf, asked) & vbLf & "=====" & vbLf)
         Return asked
@@ -275,6 +275,9 @@ Public Class CirJobTests
         Assert.Equal("1", Scalar("select count(*) from lib_circulation where itemid = '6001-2' and userid = 1001 and returndate is null"))
         Assert.Equal("1", Ctl(Of ToolStripLabel)(import, "lblcountSuccess").Text)
         Assert.Contains("NOSUCHCODE", IO.File.ReadAllText(IO.Path.Combine(folder, "CirOfflineImpFailed.xml")))
+        Dim saved = IO.Path.Combine(folder, "result.xls")
+        Ask("No", Sub() Raise(import, "tsbSaveImportResult_Click", Nothing, EventArgs.Empty), saved)
+        Session.WaitFor(Function() IO.File.Exists(saved))
         import.Close()
     End Sub
 
