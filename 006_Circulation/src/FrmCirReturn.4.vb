@@ -119,7 +119,7 @@ Partial Public Class FrmCirReturn
                 End If
                 dgvBibHold.Rows.Add(False, "", dr("Bibid").ToString(), dr("title").ToString(),
                                     CDate(Dates.DateTime.to_ShortDate(dr("Holddate").ToString())).ToString("dd MMM yyyy", Threading.Thread.CurrentThread.CurrentUICulture), dr("Holdstatusname").ToString(),
-                                    expireholddate, dr("queueno").ToString, My.Resources.GridEdit16, My.Resources.GridDelete16)
+                                    expireholddate, dr("queueno").ToString)
             Next
             msg = ""
             msg = "รายการจอง ({0})"
