@@ -1,6 +1,7 @@
 // Stand-in for ODP.NET's OracleDataReader over a MySqlConnector reader. Oracle hands every NUMBER
 // back as Decimal, so integer, decimal and floating columns (NUMBER is DOUBLE in MariaDB's Oracle
-// mode) arrive as Decimal here too.
+// mode) arrive as Decimal here too; a SMALLINT column stands for NUMBER(4), which ODP.NET gives as
+// Int16.
 using System;
 using System.Collections;
 using System.Data;
@@ -28,7 +29,6 @@ namespace Oracle.ManagedDataAccess.Client
             {
                 case sbyte v: return (decimal)v;
                 case byte v: return (decimal)v;
-                case short v: return (decimal)v;
                 case ushort v: return (decimal)v;
                 case int v: return (decimal)v;
                 case uint v: return (decimal)v;
@@ -48,7 +48,7 @@ namespace Oracle.ManagedDataAccess.Client
         private static Type MapType(Type t)
         {
             if (t == typeof(double) || t == typeof(float) ||
-                t == typeof(sbyte) || t == typeof(byte) || t == typeof(short) || t == typeof(ushort) ||
+                t == typeof(sbyte) || t == typeof(byte) || t == typeof(ushort) ||
                 t == typeof(int) || t == typeof(uint) || t == typeof(long) || t == typeof(ulong))
                 return typeof(decimal);
             return t;
