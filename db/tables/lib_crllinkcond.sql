@@ -1,4 +1,4 @@
 CREATE TABLE lib_crllinkcond (
-    condtid NUMBER,
+    condtid SMALLINT,
     fieldid NUMBER
 );

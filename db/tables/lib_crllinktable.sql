@@ -1,4 +1,5 @@
+-- typeid is NUMBER(4), read as Int16.
 CREATE TABLE lib_crllinktable (
     tableid NUMBER,
-    typeid VARCHAR2(50)
+    typeid SMALLINT
 );

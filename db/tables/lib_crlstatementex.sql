@@ -1,5 +1,5 @@
 CREATE TABLE lib_crlstatementex (
-    condtid NUMBER,
+    condtid SMALLINT,
     fieldid NUMBER,
     statementid NUMBER,
     value VARCHAR2(255)

@@ -1,6 +1,7 @@
+-- typeid is NUMBER(4), read as Int16.
 CREATE TABLE lib_crltype (
     gbflag NUMBER,
-    typeid VARCHAR2(50),
+    typeid SMALLINT,
     typename VARCHAR2(255),
     typestatus NUMBER
 );

@@ -3,6 +3,6 @@ CREATE TABLE lib_gbbackuprollback (
     gbid NUMBER,
     gbpostdata CLOB,
     gbpredata CLOB,
-    linkid NUMBER,
+    linkid VARCHAR2(50),
     status NUMBER
 );
