@@ -940,7 +940,6 @@ Partial Class FrmPOAcqMain
                                                               flows(host).Controls.Add(c)
                                                               flows(host).SetFlowBreak(c, breakAfter)
                                                           End Sub
-        Dim pnlLeft As New Panel With {.Dock = DockStyle.Left, .Width = 340, .Name = "pnlLayoutLeft"}
         Me.TCPOACQMain.Size = New Size(900, 480)
         Me.TCPOACQMain.Dock = DockStyle.Fill
         Me.TpMatType.Text = "Mat Type"
@@ -1227,10 +1226,6 @@ Partial Class FrmPOAcqMain
         Me.tabSubExamine.TabPages.Add(Me.tbTeamPosition)
         Me.tbTeam.Text = "Team"
         Me.tabSubExamine.TabPages.Add(Me.tbTeam)
-        Me.DataGridViewTextBoxColumn9.HeaderText = "Data Grid View Text Box Column 9"
-        Me.dtgvClaimPolicy.Columns.Add(Me.DataGridViewTextBoxColumn9)
-        Me.Amount.HeaderText = "Amount"
-        Me.dtgvClaimPolicy.Columns.Add(Me.Amount)
         Me.tbSugPos.Text = "Sug Pos"
         Me.tabSubExamine.TabPages.Add(Me.tbSugPos)
         Me.CheckBox6.Text = "Check Box 6"
@@ -1334,67 +1329,6 @@ Partial Class FrmPOAcqMain
         Me.ToolStripButton1.Text = "Tool Strip Button 1"
         Me.ToolStripButton1.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
         Me.ToolStrip1.Items.Add(Me.ToolStripButton1)
-        Me.DataGridViewCheckBoxColumn1.HeaderText = "Data Grid View Check Box Column 1"
-        Me.dgvDocList.Columns.Add(Me.DataGridViewCheckBoxColumn1)
-        Me.DataGridViewTextBoxColumn1.HeaderText = "Data Grid View Text Box Column 1"
-        Me.dgvDocList.Columns.Add(Me.DataGridViewTextBoxColumn1)
-        Me.DataGridViewTextBoxColumn2.HeaderText = "Data Grid View Text Box Column 2"
-        Me.dgvDocList.Columns.Add(Me.DataGridViewTextBoxColumn2)
-        Me.LANGCODE.HeaderText = "LANGCODE"
-        Me.dgvDocList.Columns.Add(Me.LANGCODE)
-        Me.DataGridViewCheckBoxColumn2.HeaderText = "Data Grid View Check Box Column 2"
-        Me.dgvDocList.Columns.Add(Me.DataGridViewCheckBoxColumn2)
-        Me.DataGridViewTextBoxColumn4.HeaderText = "Data Grid View Text Box Column 4"
-        Me.dgvDocList.Columns.Add(Me.DataGridViewTextBoxColumn4)
-        Me.SELECTEDLANGNAMETHAI.HeaderText = "SELECTEDLANGNAMETHAI"
-        Me.dgvDocList.Columns.Add(Me.SELECTEDLANGNAMETHAI)
-        Me.SELECTEDLANGCODE.HeaderText = "SELECTEDLANGCODE"
-        Me.dgvDocList.Columns.Add(Me.SELECTEDLANGCODE)
-        Me.DataGridViewCheckBoxColumn8.HeaderText = "Data Grid View Check Box Column 8"
-        Me.dgvDocList.Columns.Add(Me.DataGridViewCheckBoxColumn8)
-        Me.DataGridViewTextBoxColumn10.HeaderText = "Data Grid View Text Box Column 10"
-        Me.dgvDocList.Columns.Add(Me.DataGridViewTextBoxColumn10)
-        Me.DataGridViewTextBoxColumn12.HeaderText = "Data Grid View Text Box Column 12"
-        Me.dgvDocList.Columns.Add(Me.DataGridViewTextBoxColumn12)
-        Me.ColEXCTEAMID.HeaderText = "EXCTEAMID"
-        Me.ColEXCTEAMID.DataPropertyName = "excteamid"
-        Me.dgvDocList.Columns.Add(Me.ColEXCTEAMID)
-        Me.ColDEFAULTFLAG.HeaderText = "DEFAULTFLAG"
-        Me.ColDEFAULTFLAG.DataPropertyName = "defaultflag"
-        Me.dgvDocList.Columns.Add(Me.ColDEFAULTFLAG)
-        Me.ColUSEFLAG.HeaderText = "USEFLAG"
-        Me.ColUSEFLAG.DataPropertyName = "useflag"
-        Me.dgvDocList.Columns.Add(Me.ColUSEFLAG)
-        Me.DataGridViewImageColumn7.HeaderText = "Data Grid View Image Column 7"
-        Me.dgvDocList.Columns.Add(Me.DataGridViewImageColumn7)
-        Me.DataGridViewImageColumn8.HeaderText = "Data Grid View Image Column 8"
-        Me.dgvDocList.Columns.Add(Me.DataGridViewImageColumn8)
-        Me.DataGridViewTextBoxColumn17.HeaderText = "Data Grid View Text Box Column 17"
-        Me.dgvDocList.Columns.Add(Me.DataGridViewTextBoxColumn17)
-        Me.DataGridViewTextBoxColumn18.HeaderText = "Data Grid View Text Box Column 18"
-        Me.dgvDocList.Columns.Add(Me.DataGridViewTextBoxColumn18)
-        Me.DataGridViewTextBoxColumn19.HeaderText = "Data Grid View Text Box Column 19"
-        Me.dgvDocList.Columns.Add(Me.DataGridViewTextBoxColumn19)
-        Me.DataGridViewCheckBoxColumn6.HeaderText = "Data Grid View Check Box Column 6"
-        Me.dgvDocList.Columns.Add(Me.DataGridViewCheckBoxColumn6)
-        Me.DataGridViewTextBoxColumn8.HeaderText = "Data Grid View Text Box Column 8"
-        Me.dgvDocList.Columns.Add(Me.DataGridViewTextBoxColumn8)
-        Me.ColPCSDETAILTHAI.HeaderText = "PCSDETAILTHAI"
-        Me.ColPCSDETAILTHAI.DataPropertyName = "pcsdetailthai"
-        Me.dgvDocList.Columns.Add(Me.ColPCSDETAILTHAI)
-        Me.ColPCSID.HeaderText = "PCSID"
-        Me.ColPCSID.DataPropertyName = "pcsid"
-        Me.dgvDocList.Columns.Add(Me.ColPCSID)
-        Me.DataGridViewCheckBoxColumn7.HeaderText = "Data Grid View Check Box Column 7"
-        Me.dgvDocList.Columns.Add(Me.DataGridViewCheckBoxColumn7)
-        Me.DataGridViewTextBoxColumn11.HeaderText = "Data Grid View Text Box Column 11"
-        Me.dgvDocList.Columns.Add(Me.DataGridViewTextBoxColumn11)
-        Me.ColPCSDETAILTHAI2.HeaderText = "PCSDETAILTHAI2"
-        Me.ColPCSDETAILTHAI2.DataPropertyName = "pcsdetailthai2"
-        Me.dgvDocList.Columns.Add(Me.ColPCSDETAILTHAI2)
-        Me.ColPCSID2.HeaderText = "PCSID2"
-        Me.ColPCSID2.DataPropertyName = "pcsid2"
-        Me.dgvDocList.Columns.Add(Me.ColPCSID2)
         Me.tabSubDoc.Size = New Size(900, 480)
         place(Me.tbSugPos, Me.tabSubDoc, True)
         Me.TabPage1.Text = "Page 1"
@@ -1636,142 +1570,6 @@ Partial Class FrmPOAcqMain
         place(Me.TabPage6, Me.dgvCause, True)
         Me.ToolStrip2.Dock = DockStyle.Top
         Me.TabPage6.Controls.Add(Me.ToolStrip2)
-        Me.DataGridViewImageColumn2.HeaderText = "Data Grid View Image Column 2"
-        Me.dgvCause.Columns.Add(Me.DataGridViewImageColumn2)
-        Me.POSITIONID.HeaderText = "POSITIONID"
-        Me.dgvAcqPosition.Columns.Add(Me.POSITIONID)
-        Me.DataGridViewCheckBoxColumn11.HeaderText = "Data Grid View Check Box Column 11"
-        Me.dgvCause.Columns.Add(Me.DataGridViewCheckBoxColumn11)
-        Me.DataGridViewTextBoxColumn16.HeaderText = "Data Grid View Text Box Column 16"
-        Me.dgvCause.Columns.Add(Me.DataGridViewTextBoxColumn16)
-        Me.DataGridViewTextBoxColumn21.HeaderText = "Data Grid View Text Box Column 21"
-        Me.dgvCause.Columns.Add(Me.DataGridViewTextBoxColumn21)
-        Me.ColEXCTEAMID1.HeaderText = "EXCTEAMID1"
-        Me.ColEXCTEAMID1.DataPropertyName = "excteamid1"
-        Me.dgvExaimeTeam.Columns.Add(Me.ColEXCTEAMID1)
-        Me.DataGridViewTextBoxColumn23.HeaderText = "Data Grid View Text Box Column 23"
-        Me.dgvCause.Columns.Add(Me.DataGridViewTextBoxColumn23)
-        Me.DataGridViewTextBoxColumn24.HeaderText = "Data Grid View Text Box Column 24"
-        Me.dgvCause.Columns.Add(Me.DataGridViewTextBoxColumn24)
-        Me.DataGridViewImageColumn12.HeaderText = "Data Grid View Image Column 12"
-        Me.dgvCause.Columns.Add(Me.DataGridViewImageColumn12)
-        Me.DataGridViewImageColumn13.HeaderText = "Data Grid View Image Column 13"
-        Me.dgvCause.Columns.Add(Me.DataGridViewImageColumn13)
-        Me.DataGridViewCheckBoxColumn4.HeaderText = "Data Grid View Check Box Column 4"
-        Me.dgvCause.Columns.Add(Me.DataGridViewCheckBoxColumn4)
-        Me.DataGridViewTextBoxColumn6.HeaderText = "Data Grid View Text Box Column 6"
-        Me.dgvCause.Columns.Add(Me.DataGridViewTextBoxColumn6)
-        Me.DOCNAME.HeaderText = "DOCNAME"
-        Me.dgvCause.Columns.Add(Me.DOCNAME)
-        Me.TYPENAME.HeaderText = "TYPENAME"
-        Me.dgvCause.Columns.Add(Me.TYPENAME)
-        Me.DOCID.HeaderText = "DOCID"
-        Me.dgvDocList.Columns.Add(Me.DOCID)
-        Me.Coldoctype.HeaderText = "Coldoctype"
-        Me.Coldoctype.DataPropertyName = "doctype"
-        Me.dgvCause.Columns.Add(Me.Coldoctype)
-        Me.DataGridViewImageColumn3.HeaderText = "Data Grid View Image Column 3"
-        Me.dgvCause.Columns.Add(Me.DataGridViewImageColumn3)
-        Me.ColNo.HeaderText = "No"
-        Me.ColNo.DataPropertyName = "no"
-        Me.dtgvSugg.Columns.Add(Me.ColNo)
-        Me.ColStartDate.HeaderText = "Start Date"
-        Me.ColStartDate.DataPropertyName = "startdate"
-        Me.dgvCause.Columns.Add(Me.ColStartDate)
-        Me.ColEndDate.HeaderText = "End Date"
-        Me.ColEndDate.DataPropertyName = "enddate"
-        Me.dgvCause.Columns.Add(Me.ColEndDate)
-        Me.Coldescription.HeaderText = "Coldescription"
-        Me.Coldescription.DataPropertyName = "description"
-        Me.dgvCause.Columns.Add(Me.Coldescription)
-        Me.Colstart.HeaderText = "Colstart"
-        Me.Colstart.DataPropertyName = "start"
-        Me.dgvCause.Columns.Add(Me.Colstart)
-        Me.Colend.HeaderText = "Colend"
-        Me.Colend.DataPropertyName = "end"
-        Me.dgvCause.Columns.Add(Me.Colend)
-        Me.Colcycid.HeaderText = "Colcycid"
-        Me.Colcycid.DataPropertyName = "cycid"
-        Me.dtgvSugg.Columns.Add(Me.Colcycid)
-        Me.Colcycleedit.HeaderText = "Colcycleedit"
-        Me.dgvCause.Columns.Add(Me.Colcycleedit)
-        Me.DataGridViewCheckBoxColumn5.HeaderText = "Data Grid View Check Box Column 5"
-        Me.dgvCause.Columns.Add(Me.DataGridViewCheckBoxColumn5)
-        Me.DataGridViewTextBoxColumn7.HeaderText = "Data Grid View Text Box Column 7"
-        Me.dgvCause.Columns.Add(Me.DataGridViewTextBoxColumn7)
-        Me.Colcausethai.HeaderText = "Colcausethai"
-        Me.Colcausethai.DataPropertyName = "causethai"
-        Me.dgvCause.Columns.Add(Me.Colcausethai)
-        Me.Colcauseeng.HeaderText = "Colcauseeng"
-        Me.Colcauseeng.DataPropertyName = "causeeng"
-        Me.dgvCause.Columns.Add(Me.Colcauseeng)
-        Me.Colcauseid.HeaderText = "Colcauseid"
-        Me.Colcauseid.DataPropertyName = "causeid"
-        Me.dgvCause.Columns.Add(Me.Colcauseid)
-        Me.Column2.HeaderText = "Column 2"
-        Me.dgvCause.Columns.Add(Me.Column2)
-        Me.DataGridViewImageColumn4.HeaderText = "Data Grid View Image Column 4"
-        Me.dgvCause.Columns.Add(Me.DataGridViewImageColumn4)
-        Me.checkUnSelectMattype.HeaderText = "check Un Select Mattype"
-        Me.dgvCause.Columns.Add(Me.checkUnSelectMattype)
-        Me.MatTypeNo.HeaderText = "Mat Type No"
-        Me.dgvCause.Columns.Add(Me.MatTypeNo)
-        Me.MatTypeName.HeaderText = "Mat Type Name"
-        Me.dgvCause.Columns.Add(Me.MatTypeName)
-        Me.MatTypeID.HeaderText = "Mat Type ID"
-        Me.dgvCause.Columns.Add(Me.MatTypeID)
-        Me.SelectedMatChk.HeaderText = "Selected Mat Chk"
-        Me.dgvCause.Columns.Add(Me.SelectedMatChk)
-        Me.SelectMatTypeNo.HeaderText = "Select Mat Type No"
-        Me.dgvCause.Columns.Add(Me.SelectMatTypeNo)
-        Me.SelectedMatTypeName.HeaderText = "Selected Mat Type Name"
-        Me.dgvCause.Columns.Add(Me.SelectedMatTypeName)
-        Me.SelectedMatTypeID.HeaderText = "Selected Mat Type ID"
-        Me.dgvCause.Columns.Add(Me.SelectedMatTypeID)
-        Me.check.HeaderText = "check"
-        Me.dgvCause.Columns.Add(Me.check)
-        Me.DataGridViewTextBoxColumn3.HeaderText = "Data Grid View Text Box Column 3"
-        Me.dgvCause.Columns.Add(Me.DataGridViewTextBoxColumn3)
-        Me.PRIONAME.HeaderText = "PRIONAME"
-        Me.dgvPriority.Columns.Add(Me.PRIONAME)
-        Me.PRIONAMEENG.HeaderText = "PRIONAMEENG"
-        Me.dgvCause.Columns.Add(Me.PRIONAMEENG)
-        Me.PrioDesc.HeaderText = "Prio Desc"
-        Me.dgvCause.Columns.Add(Me.PrioDesc)
-        Me.PRIOID.HeaderText = "PRIOID"
-        Me.dgvPriority.Columns.Add(Me.PRIOID)
-        Me.edit.HeaderText = "edit"
-        Me.dgvCause.Columns.Add(Me.edit)
-        Me.Del.HeaderText = "Del"
-        Me.dgvCause.Columns.Add(Me.Del)
-        Me.DataGridViewCheckBoxColumn9.HeaderText = "Data Grid View Check Box Column 9"
-        Me.dgvCause.Columns.Add(Me.DataGridViewCheckBoxColumn9)
-        Me.DataGridViewTextBoxColumn14.HeaderText = "Data Grid View Text Box Column 14"
-        Me.dgvCause.Columns.Add(Me.DataGridViewTextBoxColumn14)
-        Me.colpositionname.HeaderText = "colpositionname"
-        Me.colpositionname.DataPropertyName = "positionname"
-        Me.dgvCause.Columns.Add(Me.colpositionname)
-        Me.Colpositionid.HeaderText = "Colpositionid"
-        Me.Colpositionid.DataPropertyName = "positionid"
-        Me.dgvSelectedSugPosition.Columns.Add(Me.Colpositionid)
-        Me.Collocationid.HeaderText = "Collocationid"
-        Me.Collocationid.DataPropertyName = "locationid"
-        Me.dgvCause.Columns.Add(Me.Collocationid)
-        Me.Column1.HeaderText = "Column 1"
-        Me.dgvCause.Columns.Add(Me.Column1)
-        Me.DataGridViewCheckBoxColumn10.HeaderText = "Data Grid View Check Box Column 10"
-        Me.dgvCause.Columns.Add(Me.DataGridViewCheckBoxColumn10)
-        Me.DataGridViewTextBoxColumn13.HeaderText = "Data Grid View Text Box Column 13"
-        Me.dgvCause.Columns.Add(Me.DataGridViewTextBoxColumn13)
-        Me.DataGridViewTextBoxColumn15.HeaderText = "Data Grid View Text Box Column 15"
-        Me.dgvCause.Columns.Add(Me.DataGridViewTextBoxColumn15)
-        Me.Colepositionid.HeaderText = "Colepositionid"
-        Me.Colepositionid.DataPropertyName = "epositionid"
-        Me.dgvESuggest.Columns.Add(Me.Colepositionid)
-        Me.DataGridViewTextBoxColumn20.HeaderText = "Data Grid View Text Box Column 20"
-        Me.dgvCause.Columns.Add(Me.DataGridViewTextBoxColumn20)
-        Me.DataGridViewImageColumn5.HeaderText = "Data Grid View Image Column 5"
-        Me.dgvCause.Columns.Add(Me.DataGridViewImageColumn5)
         Me.ToolStrip7.Dock = DockStyle.Top
         Me.TabPage6.Controls.Add(Me.ToolStrip7)
         Me.tsbSave.Text = "Save"
@@ -1862,14 +1660,6 @@ Partial Class FrmPOAcqMain
         Me.Button8.Text = "Button 8"
         Me.Button8.AutoSize = True
         place(Me.TabPage8, Me.Button8, True)
-        Me.DataGridViewImageColumn6.HeaderText = "Data Grid View Image Column 6"
-        Me.dgvESuggest.Columns.Add(Me.DataGridViewImageColumn6)
-        Me.DataGridViewImageColumn9.HeaderText = "Data Grid View Image Column 9"
-        Me.dgvESuggest.Columns.Add(Me.DataGridViewImageColumn9)
-        Me.DataGridViewImageColumn10.HeaderText = "Data Grid View Image Column 10"
-        Me.dgvESuggest.Columns.Add(Me.DataGridViewImageColumn10)
-        Me.DataGridViewImageColumn11.HeaderText = "Data Grid View Image Column 11"
-        Me.dgvESuggest.Columns.Add(Me.DataGridViewImageColumn11)
         Me.dgvExaimeTeam.Size = New Size(900, 280)
         Me.dgvExaimeTeam.AllowUserToAddRows = False
         Me.dgvExaimeTeam.RowHeadersVisible = False
@@ -1886,42 +1676,304 @@ Partial Class FrmPOAcqMain
         Me.Label91.Text = "Label 91"
         Me.Label91.AutoSize = True
         place(Me.TabPage8, Me.Label91, False)
-        Me.DataGridViewCheckBoxColumn3.HeaderText = "Data Grid View Check Box Column 3"
-        Me.dgvExaimeTeam.Columns.Add(Me.DataGridViewCheckBoxColumn3)
-        Me.DataGridViewTextBoxColumn5.HeaderText = "Data Grid View Text Box Column 5"
-        Me.dgvExaimeTeam.Columns.Add(Me.DataGridViewTextBoxColumn5)
-        Me.POSITIONNAMETHAI.HeaderText = "POSITIONNAMETHAI"
-        Me.dgvAcqPosition.Columns.Add(Me.POSITIONNAMETHAI)
-        Me.POSITIONNAMEENG.HeaderText = "POSITIONNAMEENG"
-        Me.dgvExaimeTeam.Columns.Add(Me.POSITIONNAMEENG)
-        Me.DataGridViewImageColumn1.HeaderText = "Data Grid View Image Column 1"
-        Me.dgvExaimeTeam.Columns.Add(Me.DataGridViewImageColumn1)
         Me.ToolStripButton9.Text = "Tool Strip Button 9"
         Me.ToolStripButton9.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
         Me.ToolStrip6.Items.Add(Me.ToolStripButton9)
-        Me.colCurNo.HeaderText = "Cur No"
-        Me.colCurNo.DataPropertyName = "curno"
-        Me.dgvExaimeTeam.Columns.Add(Me.colCurNo)
-        Me.colCurCountry.HeaderText = "Cur Country"
-        Me.colCurCountry.DataPropertyName = "curcountry"
-        Me.dgvExaimeTeam.Columns.Add(Me.colCurCountry)
-        Me.colCur.HeaderText = "Cur"
-        Me.colCur.DataPropertyName = "cur"
-        Me.dgvExaimeTeam.Columns.Add(Me.colCur)
-        Me.colCurRate.HeaderText = "Cur Rate"
-        Me.colCurRate.DataPropertyName = "currate"
-        Me.dgvExaimeTeam.Columns.Add(Me.colCurRate)
-        Me.colDate.HeaderText = "Date"
-        Me.colDate.DataPropertyName = "date"
-        Me.dgvExaimeTeam.Columns.Add(Me.colDate)
-        Me.colCurID.HeaderText = "Cur ID"
-        Me.colCurID.DataPropertyName = "curid"
-        Me.dgvExaimeTeam.Columns.Add(Me.colCurID)
-        Me.colCurUrl.HeaderText = "Cur Url"
-        Me.colCurUrl.DataPropertyName = "cururl"
-        Me.dgvExaimeTeam.Columns.Add(Me.colCurUrl)
+        ' Grid columns, in the index order the handlers read (check box, running number, edit and
+        ' delete icons, data); a column that binds a query field names it.
+        Me.checkUnSelectMattype.HeaderText = ""
+        Me.checkUnSelectMattype.Width = 30
+        Me.checkUnSelectMattype.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.dgvUnSelectMattype.Columns.Add(Me.checkUnSelectMattype)
+        Me.MatTypeNo.HeaderText = "ลำดับ"
+        Me.dgvUnSelectMattype.Columns.Add(Me.MatTypeNo)
+        Me.MatTypeName.DataPropertyName = "mattypename"
+        Me.MatTypeName.HeaderText = "ประเภทวัสดุ"
+        Me.dgvUnSelectMattype.Columns.Add(Me.MatTypeName)
+        Me.MatTypeID.DataPropertyName = "mattypeid"
+        Me.MatTypeID.HeaderText = "รหัส"
+        Me.MatTypeID.Visible = False
+        Me.dgvUnSelectMattype.Columns.Add(Me.MatTypeID)
+        Me.SelectedMatChk.HeaderText = ""
+        Me.SelectedMatChk.Width = 30
+        Me.SelectedMatChk.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.dgvSelectedMatType.Columns.Add(Me.SelectedMatChk)
+        Me.SelectMatTypeNo.HeaderText = "ลำดับ"
+        Me.dgvSelectedMatType.Columns.Add(Me.SelectMatTypeNo)
+        Me.SelectedMatTypeName.DataPropertyName = "mattypename"
+        Me.SelectedMatTypeName.HeaderText = "ประเภทวัสดุ"
+        Me.dgvSelectedMatType.Columns.Add(Me.SelectedMatTypeName)
+        Me.SelectedMatTypeID.DataPropertyName = "mattypeid"
+        Me.SelectedMatTypeID.HeaderText = "รหัส"
+        Me.SelectedMatTypeID.Visible = False
+        Me.dgvSelectedMatType.Columns.Add(Me.SelectedMatTypeID)
+        Me.DataGridViewCheckBoxColumn1.HeaderText = ""
+        Me.DataGridViewCheckBoxColumn1.Width = 30
+        Me.DataGridViewCheckBoxColumn1.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.dgvUnSelectLang.Columns.Add(Me.DataGridViewCheckBoxColumn1)
+        Me.DataGridViewTextBoxColumn1.HeaderText = "ลำดับ"
+        Me.dgvUnSelectLang.Columns.Add(Me.DataGridViewTextBoxColumn1)
+        Me.DataGridViewTextBoxColumn2.DataPropertyName = "langnameeng"
+        Me.DataGridViewTextBoxColumn2.HeaderText = "ภาษา"
+        Me.dgvUnSelectLang.Columns.Add(Me.DataGridViewTextBoxColumn2)
+        Me.LANGCODE.DataPropertyName = "langcode"
+        Me.LANGCODE.HeaderText = "รหัส"
+        Me.LANGCODE.Visible = False
+        Me.dgvUnSelectLang.Columns.Add(Me.LANGCODE)
+        Me.DataGridViewCheckBoxColumn2.HeaderText = ""
+        Me.DataGridViewCheckBoxColumn2.Width = 30
+        Me.DataGridViewCheckBoxColumn2.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.dgvSelectedLang.Columns.Add(Me.DataGridViewCheckBoxColumn2)
+        Me.DataGridViewTextBoxColumn4.HeaderText = "ลำดับ"
+        Me.dgvSelectedLang.Columns.Add(Me.DataGridViewTextBoxColumn4)
+        Me.SELECTEDLANGNAMETHAI.DataPropertyName = "langnameeng"
+        Me.SELECTEDLANGNAMETHAI.HeaderText = "ภาษา"
+        Me.dgvSelectedLang.Columns.Add(Me.SELECTEDLANGNAMETHAI)
+        Me.SELECTEDLANGCODE.DataPropertyName = "langcode"
+        Me.SELECTEDLANGCODE.HeaderText = "รหัส"
+        Me.SELECTEDLANGCODE.Visible = False
+        Me.dgvSelectedLang.Columns.Add(Me.SELECTEDLANGCODE)
+        Me.check.HeaderText = ""
+        Me.check.Width = 30
+        Me.check.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.dgvPriority.Columns.Add(Me.check)
+        Me.DataGridViewTextBoxColumn3.HeaderText = "ลำดับ"
+        Me.dgvPriority.Columns.Add(Me.DataGridViewTextBoxColumn3)
+        Me.edit.Image = My.Resources.GridEdit16
+        Me.edit.Width = 30
+        Me.edit.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.dgvPriority.Columns.Add(Me.edit)
+        Me.Del.Image = My.Resources.GridDelete16
+        Me.Del.Width = 30
+        Me.Del.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.dgvPriority.Columns.Add(Me.Del)
+        Me.PRIONAME.DataPropertyName = "prioname"
+        Me.PRIONAME.HeaderText = "ระดับความต้องการ"
+        Me.dgvPriority.Columns.Add(Me.PRIONAME)
+        Me.PRIONAMEENG.DataPropertyName = "prionameeng"
+        Me.PRIONAMEENG.HeaderText = "ชื่อภาษาอังกฤษ"
+        Me.dgvPriority.Columns.Add(Me.PRIONAMEENG)
+        Me.PrioDesc.DataPropertyName = "priodescript"
+        Me.PrioDesc.HeaderText = "คำอธิบาย"
+        Me.dgvPriority.Columns.Add(Me.PrioDesc)
+        Me.PRIOID.DataPropertyName = "prioid"
+        Me.PRIOID.HeaderText = "รหัส"
+        Me.PRIOID.Visible = False
+        Me.dgvPriority.Columns.Add(Me.PRIOID)
+        Dim c_dgvAcqPosition_0 As New System.Windows.Forms.DataGridViewCheckBoxColumn With {.Name = "dgvAcqPositionCol0"}
+        c_dgvAcqPosition_0.HeaderText = ""
+        c_dgvAcqPosition_0.Width = 30
+        c_dgvAcqPosition_0.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.dgvAcqPosition.Columns.Add(c_dgvAcqPosition_0)
+        Dim c_dgvAcqPosition_1 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "dgvAcqPositionCol1"}
+        c_dgvAcqPosition_1.HeaderText = "ลำดับ"
+        Me.dgvAcqPosition.Columns.Add(c_dgvAcqPosition_1)
+        Me.DataGridViewImageColumn2.Image = My.Resources.GridEdit16
+        Me.DataGridViewImageColumn2.Width = 30
+        Me.DataGridViewImageColumn2.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.dgvAcqPosition.Columns.Add(Me.DataGridViewImageColumn2)
+        Dim c_dgvAcqPosition_3 As New System.Windows.Forms.DataGridViewImageColumn With {.Name = "dgvAcqPositionCol3"}
+        c_dgvAcqPosition_3.Image = My.Resources.GridDelete16
+        c_dgvAcqPosition_3.Width = 30
+        c_dgvAcqPosition_3.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.dgvAcqPosition.Columns.Add(c_dgvAcqPosition_3)
+        Me.POSITIONID.DataPropertyName = "positionid"
+        Me.POSITIONID.HeaderText = "รหัส"
+        Me.POSITIONID.Visible = False
+        Me.dgvAcqPosition.Columns.Add(Me.POSITIONID)
+        Dim c_dgvAcqPosition_5 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "POSITIONNAMETHAI"}
+        c_dgvAcqPosition_5.DataPropertyName = "positionnamethai"
+        c_dgvAcqPosition_5.HeaderText = "ตำแหน่ง"
+        Me.dgvAcqPosition.Columns.Add(c_dgvAcqPosition_5)
+        Dim c_dgvAcqPosition_6 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "POSITIONNAMEENG"}
+        c_dgvAcqPosition_6.DataPropertyName = "positionnameeng"
+        c_dgvAcqPosition_6.HeaderText = "ตำแหน่ง (อังกฤษ)"
+        Me.dgvAcqPosition.Columns.Add(c_dgvAcqPosition_6)
+        Me.DataGridViewCheckBoxColumn6.HeaderText = ""
+        Me.DataGridViewCheckBoxColumn6.Width = 30
+        Me.DataGridViewCheckBoxColumn6.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.dgvUnselectStatus.Columns.Add(Me.DataGridViewCheckBoxColumn6)
+        Me.DataGridViewTextBoxColumn8.HeaderText = "ลำดับ"
+        Me.dgvUnselectStatus.Columns.Add(Me.DataGridViewTextBoxColumn8)
+        Me.ColPCSDETAILTHAI.DataPropertyName = "pcsdetailthai"
+        Me.ColPCSDETAILTHAI.HeaderText = "สถานะ"
+        Me.dgvUnselectStatus.Columns.Add(Me.ColPCSDETAILTHAI)
+        Me.ColPCSID.DataPropertyName = "pcsid"
+        Me.ColPCSID.HeaderText = "รหัส"
+        Me.ColPCSID.Visible = False
+        Me.dgvUnselectStatus.Columns.Add(Me.ColPCSID)
+        Me.DataGridViewCheckBoxColumn7.HeaderText = ""
+        Me.DataGridViewCheckBoxColumn7.Width = 30
+        Me.DataGridViewCheckBoxColumn7.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.dgvSelectedStatus.Columns.Add(Me.DataGridViewCheckBoxColumn7)
+        Me.DataGridViewTextBoxColumn11.HeaderText = "ลำดับ"
+        Me.dgvSelectedStatus.Columns.Add(Me.DataGridViewTextBoxColumn11)
+        Me.ColPCSDETAILTHAI2.DataPropertyName = "pcsdetailthai"
+        Me.ColPCSDETAILTHAI2.HeaderText = "สถานะ"
+        Me.dgvSelectedStatus.Columns.Add(Me.ColPCSDETAILTHAI2)
+        Me.ColPCSID2.DataPropertyName = "pcsid"
+        Me.ColPCSID2.HeaderText = "รหัส"
+        Me.ColPCSID2.Visible = False
+        Me.dgvSelectedStatus.Columns.Add(Me.ColPCSID2)
+        Me.ColNo.HeaderText = "ลำดับ"
+        Me.dtgvSugg.Columns.Add(Me.ColNo)
+        Me.ColStartDate.HeaderText = "วันเริ่มต้น"
+        Me.dtgvSugg.Columns.Add(Me.ColStartDate)
+        Me.ColEndDate.HeaderText = "วันสิ้นสุด"
+        Me.dtgvSugg.Columns.Add(Me.ColEndDate)
+        Me.Coldescription.HeaderText = "คำอธิบาย"
+        Me.dtgvSugg.Columns.Add(Me.Coldescription)
+        Me.Colstart.Visible = False
+        Me.dtgvSugg.Columns.Add(Me.Colstart)
+        Me.Colend.Visible = False
+        Me.dtgvSugg.Columns.Add(Me.Colend)
+        Me.Colcycid.Visible = False
+        Me.dtgvSugg.Columns.Add(Me.Colcycid)
+        Me.Colcycleedit.Image = My.Resources.GridEdit16
+        Me.Colcycleedit.Width = 30
+        Me.Colcycleedit.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.dtgvSugg.Columns.Add(Me.Colcycleedit)
+        Me.DataGridViewTextBoxColumn9.HeaderText = "ครั้งที่"
+        Me.dtgvClaimPolicy.Columns.Add(Me.DataGridViewTextBoxColumn9)
+        Me.Amount.HeaderText = "จำนวนวัน"
+        Me.dtgvClaimPolicy.Columns.Add(Me.Amount)
+        Me.DataGridViewCheckBoxColumn9.HeaderText = ""
+        Me.DataGridViewCheckBoxColumn9.Width = 30
+        Me.DataGridViewCheckBoxColumn9.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.dgvSelectedSugPosition.Columns.Add(Me.DataGridViewCheckBoxColumn9)
+        Me.DataGridViewTextBoxColumn14.HeaderText = "ลำดับ"
+        Me.dgvSelectedSugPosition.Columns.Add(Me.DataGridViewTextBoxColumn14)
+        Me.Column1.Image = My.Resources.GridDelete16
+        Me.Column1.Width = 30
+        Me.Column1.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.Column1.HeaderText = ""
+        Me.Column1.Width = 30
+        Me.Column1.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.dgvSelectedSugPosition.Columns.Add(Me.Column1)
+        Me.colpositionname.DataPropertyName = "positionname"
+        Me.colpositionname.HeaderText = "ตำแหน่ง"
+        Me.dgvSelectedSugPosition.Columns.Add(Me.colpositionname)
+        Me.Colpositionid.DataPropertyName = "pttypeid"
+        Me.Colpositionid.HeaderText = "รหัส"
+        Me.Colpositionid.Visible = False
+        Me.dgvSelectedSugPosition.Columns.Add(Me.Colpositionid)
+        Me.Collocationid.DataPropertyName = "locationid"
+        Me.Collocationid.HeaderText = "สาขา"
+        Me.Collocationid.Visible = False
+        Me.dgvSelectedSugPosition.Columns.Add(Me.Collocationid)
+        Me.DataGridViewCheckBoxColumn10.HeaderText = ""
+        Me.DataGridViewCheckBoxColumn10.Width = 30
+        Me.DataGridViewCheckBoxColumn10.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.dgvESuggest.Columns.Add(Me.DataGridViewCheckBoxColumn10)
+        Me.DataGridViewTextBoxColumn13.HeaderText = "ลำดับ"
+        Me.dgvESuggest.Columns.Add(Me.DataGridViewTextBoxColumn13)
+        Me.DataGridViewImageColumn5.Image = My.Resources.GridDelete16
+        Me.DataGridViewImageColumn5.Width = 30
+        Me.DataGridViewImageColumn5.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.dgvESuggest.Columns.Add(Me.DataGridViewImageColumn5)
+        Me.DataGridViewTextBoxColumn15.DataPropertyName = "positionname"
+        Me.DataGridViewTextBoxColumn15.HeaderText = "ตำแหน่ง"
+        Me.dgvESuggest.Columns.Add(Me.DataGridViewTextBoxColumn15)
+        Me.Colepositionid.DataPropertyName = "pttypeid"
+        Me.Colepositionid.HeaderText = "รหัส"
+        Me.Colepositionid.Visible = False
+        Me.dgvESuggest.Columns.Add(Me.Colepositionid)
+        Me.DataGridViewTextBoxColumn20.DataPropertyName = "locationid"
+        Me.DataGridViewTextBoxColumn20.HeaderText = "สาขา"
+        Me.DataGridViewTextBoxColumn20.Visible = False
+        Me.dgvESuggest.Columns.Add(Me.DataGridViewTextBoxColumn20)
+        Me.DataGridViewCheckBoxColumn11.HeaderText = ""
+        Me.DataGridViewCheckBoxColumn11.Width = 30
+        Me.DataGridViewCheckBoxColumn11.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.dgvExaimeTeam.Columns.Add(Me.DataGridViewCheckBoxColumn11)
+        Me.DataGridViewTextBoxColumn16.HeaderText = "ลำดับ"
+        Me.dgvExaimeTeam.Columns.Add(Me.DataGridViewTextBoxColumn16)
+        Me.DataGridViewTextBoxColumn21.HeaderText = "กลุ่มตรวจรับ"
+        Me.dgvExaimeTeam.Columns.Add(Me.DataGridViewTextBoxColumn21)
+        Me.ColEXCTEAMID1.HeaderText = "รหัส"
+        Me.ColEXCTEAMID1.Visible = False
+        Me.dgvExaimeTeam.Columns.Add(Me.ColEXCTEAMID1)
+        Me.DataGridViewTextBoxColumn23.HeaderText = "ค่าเริ่มต้น"
+        Me.dgvExaimeTeam.Columns.Add(Me.DataGridViewTextBoxColumn23)
+        Me.DataGridViewTextBoxColumn24.HeaderText = "สถานะ"
+        Me.dgvExaimeTeam.Columns.Add(Me.DataGridViewTextBoxColumn24)
+        Me.DataGridViewImageColumn12.Image = My.Resources.GridEdit16
+        Me.DataGridViewImageColumn12.Width = 30
+        Me.DataGridViewImageColumn12.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.dgvExaimeTeam.Columns.Add(Me.DataGridViewImageColumn12)
+        Me.DataGridViewImageColumn13.Image = My.Resources.GridDelete16
+        Me.DataGridViewImageColumn13.Width = 30
+        Me.DataGridViewImageColumn13.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.dgvExaimeTeam.Columns.Add(Me.DataGridViewImageColumn13)
+        Me.DataGridViewTextBoxColumn17.HeaderText = "ลำดับ"
+        Me.dgvExamineInTeam.Columns.Add(Me.DataGridViewTextBoxColumn17)
+        Me.DataGridViewTextBoxColumn18.HeaderText = "ชื่อ"
+        Me.dgvExamineInTeam.Columns.Add(Me.DataGridViewTextBoxColumn18)
+        Me.DataGridViewTextBoxColumn19.HeaderText = "ตำแหน่ง"
+        Me.dgvExamineInTeam.Columns.Add(Me.DataGridViewTextBoxColumn19)
+        Me.DataGridViewCheckBoxColumn4.HeaderText = ""
+        Me.DataGridViewCheckBoxColumn4.Width = 30
+        Me.DataGridViewCheckBoxColumn4.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.dgvDocList.Columns.Add(Me.DataGridViewCheckBoxColumn4)
+        Me.DataGridViewTextBoxColumn6.HeaderText = "ลำดับ"
+        Me.dgvDocList.Columns.Add(Me.DataGridViewTextBoxColumn6)
+        Me.DOCNAME.HeaderText = "เอกสาร"
+        Me.dgvDocList.Columns.Add(Me.DOCNAME)
+        Me.TYPENAME.HeaderText = "ประเภท"
+        Me.dgvDocList.Columns.Add(Me.TYPENAME)
+        Me.DOCID.HeaderText = "รหัส"
+        Me.DOCID.Visible = False
+        Me.dgvDocList.Columns.Add(Me.DOCID)
+        Me.Coldoctype.Visible = False
+        Me.dgvDocList.Columns.Add(Me.Coldoctype)
+        Me.DataGridViewImageColumn3.Image = My.Resources.GridEdit16
+        Me.DataGridViewImageColumn3.Width = 30
+        Me.DataGridViewImageColumn3.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.dgvDocList.Columns.Add(Me.DataGridViewImageColumn3)
+        Me.DataGridViewCheckBoxColumn5.HeaderText = ""
+        Me.DataGridViewCheckBoxColumn5.Width = 30
+        Me.DataGridViewCheckBoxColumn5.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.dgvCause.Columns.Add(Me.DataGridViewCheckBoxColumn5)
+        Me.DataGridViewTextBoxColumn7.HeaderText = "ลำดับ"
+        Me.dgvCause.Columns.Add(Me.DataGridViewTextBoxColumn7)
+        Me.Colcausethai.HeaderText = "สาเหตุ"
+        Me.dgvCause.Columns.Add(Me.Colcausethai)
+        Me.Colcauseeng.HeaderText = "สาเหตุ (อังกฤษ)"
+        Me.dgvCause.Columns.Add(Me.Colcauseeng)
+        Me.Colcauseid.HeaderText = "รหัส"
+        Me.Colcauseid.Visible = False
+        Me.dgvCause.Columns.Add(Me.Colcauseid)
+        Me.Column2.Image = My.Resources.GridEdit16
+        Me.Column2.Width = 30
+        Me.Column2.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.Column2.HeaderText = ""
+        Me.Column2.Width = 30
+        Me.Column2.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.dgvCause.Columns.Add(Me.Column2)
+        Me.DataGridViewImageColumn4.Image = My.Resources.GridDelete16
+        Me.DataGridViewImageColumn4.Width = 30
+        Me.DataGridViewImageColumn4.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.dgvCause.Columns.Add(Me.DataGridViewImageColumn4)
+        Dim c_dgvCurrency_0 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "dgvCurrencyCol0"}
+        c_dgvCurrency_0.HeaderText = "ลำดับ"
+        Me.dgvCurrency.Columns.Add(c_dgvCurrency_0)
+        Dim c_dgvCurrency_1 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "dgvCurrencyCol1"}
+        c_dgvCurrency_1.HeaderText = "ประเทศ"
+        Me.dgvCurrency.Columns.Add(c_dgvCurrency_1)
+        Dim c_dgvCurrency_2 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "dgvCurrencyCol2"}
+        c_dgvCurrency_2.HeaderText = "สกุลเงิน"
+        Me.dgvCurrency.Columns.Add(c_dgvCurrency_2)
+        Dim c_dgvCurrency_3 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "dgvCurrencyCol3"}
+        c_dgvCurrency_3.HeaderText = "อัตรา"
+        Me.dgvCurrency.Columns.Add(c_dgvCurrency_3)
+        Dim c_dgvCurrency_4 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "dgvCurrencyCol4"}
+        c_dgvCurrency_4.HeaderText = "ปรับปรุงล่าสุด"
+        Me.dgvCurrency.Columns.Add(c_dgvCurrency_4)
+        Dim c_dgvCurrency_5 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "dgvCurrencyCol5"}
+        Me.dgvCurrency.Columns.Add(c_dgvCurrency_5)
+        Dim c_dgvCurrency_6 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "dgvCurrencyCol6"}
+        Me.dgvCurrency.Columns.Add(c_dgvCurrency_6)
         pnlBackground.Controls.Add(Me.TCPOACQMain)
-        pnlBackground.Controls.Add(pnlLeft)
         Me.ClientSize = New Size(1100, 700)
     End Sub
 End Class
