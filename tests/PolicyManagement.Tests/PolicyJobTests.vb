@@ -307,4 +307,22 @@ Public Class PolicyJobTests
         Dim form = Open("mnuPOrd")
         form.Close()
     End Sub
+
+    <Fact>
+    Public Sub M17_AMaterialTypeMovesBetweenTheAcquisitionLists()
+        Dim form = Open("mnuPOAcq")
+        Dim selected = Session.Find(Of DataGridView)(form, "dgvSelectedMatType")
+        Dim id = CStr(selected.Rows(0).Cells("SelectedMatTypeID").Value)
+        selected.Rows(0).Cells(0).Value = True
+        Session.Raise(form, "btnDeSelect_Click", Nothing, EventArgs.Empty)
+        Assert.Equal("0", Scalar("select acqflag from lib_materialtype where mattypeid=:id", New SQLParam(":id", id)))
+        Dim unselected = Session.Find(Of DataGridView)(form, "dgvUnSelectMattype")
+        unselected.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("MatTypeID").Value) = id).Cells(0).Value = True
+        Session.Raise(form, "btnSelect_Click", Nothing, EventArgs.Empty)
+        Assert.Equal("1", Scalar("select acqflag from lib_materialtype where mattypeid=:id", New SQLParam(":id", id)))
+        Session.Find(Of TabControl)(form, "TCPOACQMain").SelectedTab = Session.Find(Of TabPage)(form, "TpPriority")
+        Dim priority = Session.Find(Of DataGridView)(form, "dgvPriority")
+        Assert.Equal(Scalar("select prioid from lib_acqprio order by weight fetch first 1 rows only"), CStr(priority.Rows(0).Cells("PRIOID").Value))
+        form.Close()
+    End Sub
 End Class
