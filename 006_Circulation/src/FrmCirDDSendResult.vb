@@ -26,12 +26,12 @@ Public Class FrmCirDDSendResult
         ' This call is required by the designer.
         InitializeComponent()
 
-        reqGrpID = GrpID
+        reqGrpCode = GrpID
     End Sub
     Public Overrides Sub Refresh()
         MyBase.Refresh()
-        If reqGrpID <> "" Then
-            Load_GRP(reqGrpID)
+        If reqGrpCode <> "" Then
+            Load_GRP(reqGrpCode)
         End If
     End Sub
     Private Sub FrmCirDDSendResult_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

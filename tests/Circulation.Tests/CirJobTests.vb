@@ -431,6 +431,16 @@ Public Class CirJobTests
         Assert.NotEqual("", Scalar("select g.ddreqgrpcode from lib_ddrequest r join lib_ddrequestgroup g on r.ddreqgrpid = g.ddreqgrpid where r.ddreqid = :id", New SQLParam(":id", ddreqid)))
         Assert.Contains(Ctl(Of DataGridView)(form, "dgvRound").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("colrddreqid").Value) = ddreqid)
         Application.OpenForms.OfType(Of Global.Circulation.FrmCirDoc).Single.Close()
+        Dim code = Scalar("select g.ddreqgrpcode from lib_ddrequest r join lib_ddrequestgroup g on r.ddreqgrpid = g.ddreqgrpid where r.ddreqid = :id", New SQLParam(":id", ddreqid))
+        AskWithDialog(Of Global.Circulation.FrmCirDDSendResult)(Sub(f)
+                                                                    Ctl(Of TextBox)(f, "txtGRPCODE").Text = code
+                                                                    Raise(f, "btnGRPCODE_Click", Nothing, EventArgs.Empty)
+                                                                    Dim items = Ctl(Of DataGridView)(f, "dgvDDGRPItem")
+                                                                    items.CurrentCell = items.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                                                                    Raise(f, "btnIn_Click", Nothing, EventArgs.Empty)
+                                                                    Raise(f, "btnSave_Click", Nothing, EventArgs.Empty)
+                                                                End Sub, "Yes", Sub() Raise(form, "tsbExamAdd_Click", Nothing, EventArgs.Empty))
+        Assert.Equal("6", Scalar("select ddreqstatus from lib_ddrequest where ddreqid = :id", New SQLParam(":id", ddreqid)))
         form.Close()
     End Sub
 
