@@ -53,4 +53,14 @@ Partial Public Class FrmNewOffline
         Me._patternList.Add("VTLS", "^\d{3}[ ][\t]..[\t]..[\t].+[\n]|^\d{3}[ ][\t]..[\t]..[\t].+")
         Me._patternList.Add("WALAI AutoLib", "^\d{3}[\t].[\t].[\t].+[\n]|^\d{3}[\t].[\t].[\t].+")
     End Sub
+
+    Private Sub FrmNewOffline_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        ' Mono sizes neither the hosted panels nor the tool strip to their contents: they take their
+        ' preferred sizes once the form has its language and font.
+        For Each host As ToolStripControlHost In tspMainMenu.Items.OfType(Of ToolStripControlHost)()
+            host.Control.Size = host.Control.PreferredSize
+        Next
+        tspMainMenu.AutoSize = False
+        tspMainMenu.Height = tspMainMenu.Items.Cast(Of ToolStripItem).Max(Function(i) i.GetPreferredSize(Size.Empty).Height + i.Margin.Vertical) + tspMainMenu.Padding.Vertical
+    End Sub
 End Class

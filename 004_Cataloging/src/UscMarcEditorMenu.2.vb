@@ -340,6 +340,13 @@ Partial Public Class UscMarcEditorMenu
 #End Region
 
     Private Sub UscMarcEditorMenu_Load(ByVal sender As System.Object, ByVal e As EventArgs) Handles MyBase.Load
+        ' Mono sizes neither the hosted panels nor the tool strip to their contents: they take their
+        ' preferred sizes once the form has its language and font.
+        For Each host As ToolStripControlHost In tspMainMenu.Items.OfType(Of ToolStripControlHost)().Concat(tspRightMenu.Items.OfType(Of ToolStripControlHost)())
+            host.Control.Size = host.Control.PreferredSize
+        Next
+        tspMainMenu.AutoSize = False
+        tspMainMenu.Height = tspMainMenu.Items.Cast(Of ToolStripItem).Max(Function(i) i.GetPreferredSize(Size.Empty).Height + i.Margin.Vertical) + tspMainMenu.Padding.Vertical
         If Not Me.DesignMode AndAlso Not BibID Is Nothing Then
             ' Skipped in the designer and when no BibID is set.
             UscBookCover1.Nevigate(BibID)

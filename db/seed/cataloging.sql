@@ -712,7 +712,7 @@ insert into lib_dccrosswalk (dccrswkid, dcelid, tagid, subfield, mainconvert, pr
 insert into lib_dccrosswalk (dccrswkid, dcelid, tagid, subfield, mainconvert, priority) values (10, 8, '020', 'a', '1', '1');
 insert into lib_dccrosswalk (dccrswkid, dcelid, tagid, subfield, mainconvert, priority) values (11, 9, '041', 'a', '1', '1');
 insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag, bookshelfflag, inventflag, suppressflag) values (1, 'ปกติ', 'On shelf', '1', '1', '1', '0');
-insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag, bookshelfflag, inventflag, suppressflag) values (2, 'ซ่อม', 'In repair', '0', '0', '1', '0');
+insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag, bookshelfflag, inventflag, suppressflag) values (2, 'ยืมออก', 'Checked out', '0', '1', '1', '0');
 insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag, bookshelfflag, inventflag, suppressflag) values (3, 'สูญหาย', 'Lost', '0', '0', '0', '1');
 insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag, bookshelfflag, inventflag, suppressflag) values (13, 'สั่งซื้อ', 'On order', '0', '0', '0', '1');
 insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag, bookshelfflag, inventflag, suppressflag) values (15, 'ดำเนินการทางเทคนิค', 'In processing', '0', '0', '0', '1');

@@ -275,11 +275,11 @@ Public Class CatalogingJobTests
         Session.Answering("OK", Sub() Session.Raise(f, "tsbImport_Click", Nothing, EventArgs.Empty), file)
         Assert.Equal(2, Session.Find(Of DataGridView)(f, "dgvItem").Rows.Count)
         Session.Find(Of CheckBox)(f, "chkStatus").Checked = True
-        Session.Find(Of ComboBox)(f, "cmbItemStatus").SelectedValue = 2D
+        Session.Find(Of ComboBox)(f, "cmbItemStatus").SelectedValue = 15D
         Session.Answering("Yes", Sub() Session.Raise(f, "btnStart_Click", Nothing, EventArgs.Empty))
         For Each b In barcodes
-            Assert.Equal("2", Scalar("select itemstatusid from lib_item where barcode=:c", New SQLParam(":c", b)))
-            Assert.Equal("1", Scalar("select count(*) from lib_itemstatuschange where itemid=:i and oldstatus=1 and newstatus=2", New SQLParam(":i", "g" & b)))
+            Assert.Equal("15", Scalar("select itemstatusid from lib_item where barcode=:c", New SQLParam(":c", b)))
+            Assert.Equal("1", Scalar("select count(*) from lib_itemstatuschange where itemid=:i and oldstatus=1 and newstatus=15", New SQLParam(":i", "g" & b)))
         Next
         f.Close()
         IO.File.Delete(file)
