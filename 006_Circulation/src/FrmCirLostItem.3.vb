@@ -293,6 +293,9 @@ Partial Public Class FrmCirLostItem
     Private Sub tsbCheckoutHistory_Click(sender As Object, e As System.EventArgs) Handles tsbCheckoutHistory.Click
         If objPatron Is Nothing Then Exit Sub
         Dim _dt = objPatron.CheckoutCurrent
+        ' The loan list names no patron; the document prints the one on screen with each loan.
+        _dt.Columns.Add("patroncode").Expression = "'" & objPatron.PatronCode.Replace("'", "''") & "'"
+        _dt.Columns.Add("patronname").Expression = "'" & objPatron.Patronname.Replace("'", "''") & "'"
         Dim _frm = New FrmCirDoc("CHECKOUTHISTORY", _dt, Nothing)
         _frm.Show()
     End Sub

@@ -361,6 +361,8 @@ Public Class CirJobTests
         Assert.Equal("35", Scalar("select itemstatusid from lib_item where itemid = '6002-1'"))
         Dim notice = Application.OpenForms.OfType(Of Global.Circulation.FrmCirDoc).Single
         notice.Close()
+        Raise(form, "tsbCheckoutHistory_Click", Nothing, EventArgs.Empty)
+        Application.OpenForms.OfType(Of Global.Circulation.FrmCirDoc).Single.Close()
         Dim lost = Ctl(Of DataGridView)(form, "dgvlost")
         Assert.Equal(1, lost.Rows.Count)
         lost.CurrentCell = lost.Rows(0).Cells("collostbarcode")
