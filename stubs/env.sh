@@ -14,9 +14,11 @@ export LD_LIBRARY_PATH="$(cd "$(dirname "${BASH_SOURCE[0]}")/.." && pwd)/out${LD
 export FONTCONFIG_FILE="$(cd "$(dirname "${BASH_SOURCE[0]}")" && pwd)/fonts/fonts.conf"
 if [ -z "${DISPLAY:-}" ]; then
     export DISPLAY=:77
-    if ! xdpyinfo -display "$DISPLAY" >/dev/null 2>&1 && ! [ -e /tmp/.X11-unix/X77 ]; then
+    if ! xdpyinfo -display "$DISPLAY" >/dev/null 2>&1; then
+        # A socket or lock left by an Xvfb that no longer runs would stop the new one.
+        rm -f /tmp/.X11-unix/X77 /tmp/.X77-lock
         (Xvfb "$DISPLAY" -screen 0 1366x768x24 -nolisten tcp >/dev/null 2>&1 &)
-        sleep 1
+        for i in $(seq 50); do xdpyinfo -display "$DISPLAY" >/dev/null 2>&1 && break; sleep 0.2; done
     fi
 fi
 # The database: MariaDB in Oracle mode on 127.0.0.1:1521, database $ELVERIX_DB (stubs/mariadb/start.sh).
