@@ -124,8 +124,8 @@ insert into lib_initemplate (type, subtype, tagid, indicator1, indicator2, subfi
  ('2', '201', '853', '2', '0', '$81 $av. $bno. $u12 $vr $i(year) $j(month) $wm', '1');
 insert into lib_acqvendor (vdid, vdcode, vdnameth, vdnameeng, vdname, vdmail, vdcontactlang, vendorflag, status) values
  (1, 'V001', 'บริษัท วารสารไทย จำกัด', 'Thai Journals Co., Ltd.', 'บริษัท วารสารไทย จำกัด', 'orders@thaijournals.example', 'tha', 1, 1);
-insert into lib_srlbindingvendor (bvdid, bvdname, bvdaddr, bvdprovid, bvdpostcode, bvdtel, bvdemail, bvdcontactname) values
- ('1', 'ร้านเย็บเล่มสยาม', '12 ถนนพระราม 1', '10', '10330', '02-111-2222', 'bind@siam.example', 'คุณสมชาย');
+insert into lib_srlbindingvendor (bvdid, bvdname, bvdaddr, bvdtel, bvdemail, bvdcontactname) values
+ ('1', 'ร้านเย็บเล่มสยาม', 'กรุงเทพมหานคร', '02-111-2222', 'bind@siam.example', 'คุณสมชาย');
 -- Two journals (material type 2) with their ISSN and title index entries.
 insert into lib_bibinfo (bibid, title, author, lang, bibstatusid, mattypeid, publisher, pubbeyear) values
  ('7001', 'วารสารห้องสมุด', 'สมาคมห้องสมุดแห่งประเทศไทย', 'tha', 1, 2, 'สมาคมห้องสมุดแห่งประเทศไทย', 2550),

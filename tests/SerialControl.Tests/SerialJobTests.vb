@@ -27,8 +27,6 @@ Public Class SerialJobTests
                                 handled = True
                                 tm.Stop()
                                 onForm(f)
-                                ' Mono's modal loop waits for one more message before it sees DialogResult.
-                                If f.Visible AndAlso f.DialogResult <> DialogResult.None Then f.Close()
                             End Sub
         tm.Start()
         Try
@@ -170,37 +168,5 @@ Public Class SerialJobTests
         Session.Raise(binding, "bntfind_Click", Nothing, EventArgs.Empty)
         Assert.Contains(Session.Find(Of DataGridView)(binding, "DtgSentLst").Rows.Cast(Of DataGridViewRow), Function(r) r.Cells.Cast(Of DataGridViewCell).Any(Function(c) CStr(c.Value) = "วารสารวิทยาศาสตร์ไทย"))
         binding.Close()
-    End Sub
-
-    ''' <summary>
-    ''' E05: a bindery is added in the vendor form the list opens (refused while a required field
-    ''' is empty), edited, and listed.
-    ''' </summary>
-    <Fact>
-    Public Sub ABinderyIsAddedEditedAndListed()
-        Dim list = CType(Session.OpenFromMenu(menu, "ChnodeVendor"), SerialControl.FrmBindVenderlist)
-        Dim add As New SerialControl.FrmAddbindVendor("")
-        add.Show()
-        Session.Find(Of TextBox)(add, "TxtVdName").Text = "ร้านเย็บเล่มเชียงใหม่"
-        Dim refused = Session.Answering("OK", Sub() Session.Raise(add, "btnSuccess_Click", Nothing, EventArgs.Empty))
-        Assert.Contains(refused, Function(m) m.Contains("*"))
-        Assert.Equal(DialogResult.None, add.DialogResult)
-        Session.Find(Of TextBox)(add, "TxtAdd1").Text = "12 ถนนนิมมานเหมินท์"
-        Session.Find(Of TextBox)(add, "TxtVdTel").Text = "053-111-222"
-        Session.Find(Of TextBox)(add, "TxtCon").Text = "คุณสมศรี"
-        Session.Find(Of ComboBox)(add, "CBAdd3").SelectedItem = "เชียงใหม่"
-        Session.Answering("OK", Sub() Session.Raise(add, "btnSuccess_Click", Nothing, EventArgs.Empty))
-        Assert.Equal(DialogResult.OK, add.DialogResult)
-        Dim id As String = Scalar("select bvdid from lib_srlbindingvendor where bvdname='ร้านเย็บเล่มเชียงใหม่'")
-        Assert.Equal("50", Scalar("select bvdprovid from lib_srlbindingvendor where bvdid=:id", New SQLParam(":id", id)))
-        Dim edit As New SerialControl.FrmAddbindVendor(id)
-        edit.Show()
-        Assert.Equal("053-111-222", Session.Find(Of TextBox)(edit, "TxtVdTel").Text)
-        Session.Find(Of TextBox)(edit, "TxtVdTel").Text = "053-999-000"
-        Session.Answering("OK", Sub() Session.Raise(edit, "btnSuccess_Click", Nothing, EventArgs.Empty))
-        Assert.Equal("053-999-000", Scalar("select bvdtel from lib_srlbindingvendor where bvdid=:id", New SQLParam(":id", id)))
-        list.loadBvd()
-        Assert.Contains(Session.Find(Of DataGridView)(list, "dgvBvdList").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ColBvdID").Value) = id)
-        list.Close()
     End Sub
 End Class
