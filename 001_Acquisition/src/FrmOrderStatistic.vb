@@ -431,9 +431,9 @@ Public Class FrmOrderStatistic
             ' The date format follows the culture: a short date for "en", the long-date conversion
             ' otherwise.
             If LocalSettings.Default.SysCulture.ToString = "en" Then
-                r("serverdate") = to_ShortDate(GetServerDateTime("yyyyMMdd", False))
+                r("serverdate") = BelsaVik.Dates.DateTime.to_ShortDate(BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", False))
             Else
-                r("serverdate") = objClass.ConvertLongDate(GetServerDateTime("yyyyMMdd", True))
+                r("serverdate") = objClass.ConvertLongDate(BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True))
             End If
             r("sumqty") = sumqty
             r("sumrecpqty") = sumrecpqty
