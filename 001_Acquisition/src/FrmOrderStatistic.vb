@@ -93,7 +93,7 @@ Public Class FrmOrderStatistic
                 cmbBudgetYear.DataSource = dt
                 cmbBudgetYear.DisplayMember = dt.Columns("year").ToString
                 cmbBudgetYear.ValueMember = dt.Columns("year").ToString
-                cmbBudgetYear.SelectedValue = getMessage("[ทั้งหมด]")
+                SelectValue(cmbBudgetYear, getMessage("[ทั้งหมด]"))
             Else
                 dr = dt.NewRow()
                 dr("year") = getMessage("[ทั้งหมด]")
@@ -101,7 +101,7 @@ Public Class FrmOrderStatistic
                 cmbBudgetYear.DataSource = dt
                 cmbBudgetYear.DisplayMember = dt.Columns("year").ToString
                 cmbBudgetYear.ValueMember = dt.Columns("year").ToString
-                cmbBudgetYear.SelectedValue = getMessage("[ทั้งหมด]")
+                SelectValue(cmbBudgetYear, getMessage("[ทั้งหมด]"))
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 2, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)

@@ -545,7 +545,7 @@ Partial Public Class FrmSelectAcq
             For Each r As DataRow In rows
                 If "=" & r("upid").ToString = ITEMUPID OrElse (r("upid").ToString = "" AndAlso ITEMUPID = " is null") Then row = r
             Next
-            cmbMatType.SelectedValue = row("mattypeid").ToString
+            SelectValue(cmbMatType, row("mattypeid").ToString)
             If pnlDetail.Controls.OfType(Of UserControl).Count = 0 Then ClearControl(GlobalVar.EditMode.View)
             ShowResource(pnlDetail, row)
             BudgetID = row("upid").ToString

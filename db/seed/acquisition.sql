@@ -82,8 +82,9 @@ insert into lib_acqvendor (vdid, vdcode, vdnameth, vdnameeng, vdaddrth, vdprovin
  (3, 'V0003', 'มูลนิธิส่งเสริมการอ่าน', 'Reading Foundation', '99 ถนนราชดำเนิน เขตพระนคร', '10', 'ไทย', '10200', '02-222-0000', '', 'info@reading.local', '', 'คุณวิชัย ให้ทาน', 'THB', '25690101', 0, 0, 0, 1, 0, 0, 1),
  (4, 'V0004', 'บริษัท ฐานข้อมูลวิชาการ จำกัด', 'Academic Databases Co., Ltd.', '88 ถนนสีลม เขตบางรัก', '10', 'ไทย', '10500', '02-233-1111', '', 'edb@academicdb.local', 'http://academicdb.local', 'คุณปรีชา ข้อมูล', 'THB', '25690101', 1, 0, 0, 0, 1, 0, 1);
 
--- The classic budget (suggestions to orders): year 2569 open, one unit with its approver.
-insert into lib_acqbudget (budgetid, year, code, status, amount, balance, startdate, enddate, lastupdate) values (1, '2569', 'BG2569', 1, 500000, 500000, '25681001', '25690930', '25681001');
+-- The classic budget (suggestions to orders): fiscal year 2570 open (its orders may be charged
+-- until lastusedate), one unit with its approver.
+insert into lib_acqbudget (budgetid, year, code, status, amount, balance, startdate, enddate, lastupdate, lastusedate, lasttransacdate) values (1, '2570', 'BG2570', 1, 500000, 500000, '25691001', '25700930', '25691001', '25700930', '25700930');
 insert into lib_acqunit (unitid, unitcode, unitnamethai, unitnameeng, parentunit, unitlevel) values (1, 'LIB', 'ห้องสมุดกลาง', 'Central Library', 0, 1), (2, 'SCI', 'คณะวิทยาศาสตร์', 'Faculty of Science', 1, 2);
 insert into lib_acqunitpolicy (upid, budgetid, unitid, amount, balance, balancetemp, officerid, userid, status, parentup, rootparent, lendflag, transferflag) values
  (1, 1, 1, 400000, 400000, 400000, 1, 1, 1, 0, 1, 0, 0),
