@@ -544,12 +544,6 @@ Partial Class FrmBudgetTransaction
         Me.tsbPay.Text = "Pay"
         Me.tsbPay.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
         Me.ToolStrip4.Items.Add(Me.tsbPay)
-        Me.Colcheck1.HeaderText = "Colcheck 1"
-        Me.dgvAPV.Columns.Add(Me.Colcheck1)
-        Me.DataGridViewTextBoxColumn15.HeaderText = "Data Grid View Text Box Column 15"
-        Me.dgvAPV.Columns.Add(Me.DataGridViewTextBoxColumn15)
-        Me.DataGridViewTextBoxColumn26.HeaderText = "Data Grid View Text Box Column 26"
-        Me.dgvAPV.Columns.Add(Me.DataGridViewTextBoxColumn26)
         Me.ToolStrip4.Items.Add(Me.ToolStripSeparator1)
         Me.ToolStrip4.Items.Add(Me.ToolStripSeparator2)
         Me.imgIcon.ImageSize = New Size(16, 16)
@@ -560,72 +554,11 @@ Partial Class FrmBudgetTransaction
         Me.tsbHelp2.Text = "Help 2"
         Me.tsbHelp2.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
         Me.ToolStrip4.Items.Add(Me.tsbHelp2)
-        Me.ColNo.HeaderText = "No"
-        Me.ColNo.DataPropertyName = "no"
-        Me.dgvAPV.Columns.Add(Me.ColNo)
-        Me.Colunitnamethai.HeaderText = "Colunitnamethai"
-        Me.Colunitnamethai.DataPropertyName = "unitnamethai"
-        Me.dgvAPV.Columns.Add(Me.Colunitnamethai)
-        Me.Colunitcode.HeaderText = "Colunitcode"
-        Me.Colunitcode.DataPropertyName = "unitcode"
-        Me.dgvAPV.Columns.Add(Me.Colunitcode)
-        Me.ColAmount.HeaderText = "Amount"
-        Me.ColAmount.DataPropertyName = "amount"
-        Me.dgvAPV.Columns.Add(Me.ColAmount)
-        Me.Colunitnameeng.HeaderText = "Colunitnameeng"
-        Me.Colunitnameeng.DataPropertyName = "unitnameeng"
-        Me.dgvAPV.Columns.Add(Me.Colunitnameeng)
-        Me.Colparentunit.HeaderText = "Colparentunit"
-        Me.Colparentunit.DataPropertyName = "parentunit"
-        Me.dgvAPV.Columns.Add(Me.Colparentunit)
-        Me.ColBUDGETID.HeaderText = "BUDGETID"
-        Me.ColBUDGETID.DataPropertyName = "budgetid"
-        Me.dgvAPV.Columns.Add(Me.ColBUDGETID)
-        Me.Colstartdate.HeaderText = "Colstartdate"
-        Me.Colstartdate.DataPropertyName = "startdate"
-        Me.dgvAPV.Columns.Add(Me.Colstartdate)
-        Me.Colenddate.HeaderText = "Colenddate"
-        Me.Colenddate.DataPropertyName = "enddate"
-        Me.dgvAPV.Columns.Add(Me.Colenddate)
-        Me.Colbalance.HeaderText = "Colbalance"
-        Me.Colbalance.DataPropertyName = "balance"
-        Me.dgvAPV.Columns.Add(Me.Colbalance)
-        Me.Collastupdate.HeaderText = "Collastupdate"
-        Me.Collastupdate.DataPropertyName = "lastupdate"
-        Me.dgvAPV.Columns.Add(Me.Collastupdate)
-        Me.Colyear.HeaderText = "Colyear"
-        Me.Colyear.DataPropertyName = "year"
-        Me.dgvAPV.Columns.Add(Me.Colyear)
-        Me.Colstatus.HeaderText = "Colstatus"
-        Me.Colstatus.DataPropertyName = "status"
-        Me.dgvAPV.Columns.Add(Me.Colstatus)
-        Me.Colcode.HeaderText = "Colcode"
-        Me.Colcode.DataPropertyName = "code"
-        Me.dgvAPV.Columns.Add(Me.Colcode)
-        Me.Coluserid.HeaderText = "Coluserid"
-        Me.Coluserid.DataPropertyName = "userid"
-        Me.dgvAPV.Columns.Add(Me.Coluserid)
-        Me.Colresponsibilityunit.HeaderText = "Colresponsibilityunit"
-        Me.Colresponsibilityunit.DataPropertyName = "responsibilityunit"
-        Me.dgvAPV.Columns.Add(Me.Colresponsibilityunit)
-        Me.Colunitid.HeaderText = "Colunitid"
-        Me.Colunitid.DataPropertyName = "unitid"
-        Me.dgvAPV.Columns.Add(Me.Colunitid)
-        Me.Collendflag.HeaderText = "Collendflag"
-        Me.Collendflag.DataPropertyName = "lendflag"
-        Me.dgvAPV.Columns.Add(Me.Collendflag)
-        Me.Coltransferflag.HeaderText = "Coltransferflag"
-        Me.Coltransferflag.DataPropertyName = "transferflag"
-        Me.dgvAPV.Columns.Add(Me.Coltransferflag)
         Me.trvNote.Size = New Size(300, 360)
         place(Me.TabPage2, Me.trvNote, True)
         Me.Label12.Text = "Balance"
         Me.Label12.AutoSize = True
         place(Me.TabPage2, Me.Label12, False)
-        Me.DataGridViewImageColumn1.HeaderText = "Data Grid View Image Column 1"
-        Me.dgvAPV.Columns.Add(Me.DataGridViewImageColumn1)
-        Me.DataGridViewImageColumn2.HeaderText = "Data Grid View Image Column 2"
-        Me.dgvAPV.Columns.Add(Me.DataGridViewImageColumn2)
         Me.Label4.Text = "Balance"
         Me.Label4.AutoSize = True
         place(Me.TabPage2, Me.Label4, False)
@@ -662,42 +595,6 @@ Partial Class FrmBudgetTransaction
         place(Me.TabPage2, Me.txtSearch1, True)
         Me.txtSearch2.Width = 220
         place(Me.TabPage2, Me.txtSearch2, True)
-        Me.Colborid.HeaderText = "Colborid"
-        Me.Colborid.DataPropertyName = "borid"
-        Me.dgvAPV.Columns.Add(Me.Colborid)
-        Me.DataGridViewTextBoxColumn16.HeaderText = "Data Grid View Text Box Column 16"
-        Me.dgvAPV.Columns.Add(Me.DataGridViewTextBoxColumn16)
-        Me.DataGridViewTextBoxColumn17.HeaderText = "Data Grid View Text Box Column 17"
-        Me.dgvAPV.Columns.Add(Me.DataGridViewTextBoxColumn17)
-        Me.Colboramount.HeaderText = "Colboramount"
-        Me.Colboramount.DataPropertyName = "boramount"
-        Me.dgvAPV.Columns.Add(Me.Colboramount)
-        Me.Colborrower.HeaderText = "Colborrower"
-        Me.Colborrower.DataPropertyName = "borrower"
-        Me.dgvAPV.Columns.Add(Me.Colborrower)
-        Me.Collender.HeaderText = "Collender"
-        Me.Collender.DataPropertyName = "lender"
-        Me.dgvAPV.Columns.Add(Me.Collender)
-        Me.Colborstatus.HeaderText = "Colborstatus"
-        Me.Colborstatus.DataPropertyName = "borstatus"
-        Me.dgvAPV.Columns.Add(Me.Colborstatus)
-        Me.Colbortype.HeaderText = "Colbortype"
-        Me.Colbortype.DataPropertyName = "bortype"
-        Me.dgvAPV.Columns.Add(Me.Colbortype)
-        Me.Coluborrower.HeaderText = "Coluborrower"
-        Me.Coluborrower.DataPropertyName = "uborrower"
-        Me.dgvAPV.Columns.Add(Me.Coluborrower)
-        Me.Colulender.HeaderText = "Colulender"
-        Me.Colulender.DataPropertyName = "ulender"
-        Me.dgvAPV.Columns.Add(Me.Colulender)
-        Me.Colpayflag2.HeaderText = "Colpayflag 2"
-        Me.Colpayflag2.DataPropertyName = "payflag2"
-        Me.dgvAPV.Columns.Add(Me.Colpayflag2)
-        Me.Colbstatus.HeaderText = "Colbstatus"
-        Me.Colbstatus.DataPropertyName = "bstatus"
-        Me.dgvAPV.Columns.Add(Me.Colbstatus)
-        Me.Colborcode.HeaderText = "Colborcode"
-        Me.dgvAPV.Columns.Add(Me.Colborcode)
         Me.Label15.Text = "Patron"
         Me.Label15.AutoSize = True
         place(Me.TabPage2, Me.Label15, False)
@@ -762,74 +659,167 @@ Partial Class FrmBudgetTransaction
         Me.btnSearchPatron2.Text = "Search Patron 2"
         Me.btnSearchPatron2.AutoSize = True
         place(Me.TabPage2, Me.btnSearchPatron2, True)
-        Me.ColTcheck.HeaderText = "Tcheck"
+        ' Grid columns, in the index order the handlers read (check box, running number, data, file
+        ' icon); a column that binds a query field names it.
+        Dim c_dgvSubbudget_0 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "ColSubNo"}
+        c_dgvSubbudget_0.HeaderText = "ลำดับ"
+        Me.dgvSubbudget.Columns.Add(c_dgvSubbudget_0)
+        Dim c_dgvSubbudget_1 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "ColSubunitnamethai"}
+        c_dgvSubbudget_1.DataPropertyName = "unitnamethai"
+        c_dgvSubbudget_1.HeaderText = "หน่วยงาน"
+        Me.dgvSubbudget.Columns.Add(c_dgvSubbudget_1)
+        Dim c_dgvSubbudget_2 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "ColSubunitcode"}
+        c_dgvSubbudget_2.DataPropertyName = "unitcode"
+        c_dgvSubbudget_2.HeaderText = "รหัส"
+        Me.dgvSubbudget.Columns.Add(c_dgvSubbudget_2)
+        Dim c_dgvSubbudget_3 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "ColSubamount"}
+        c_dgvSubbudget_3.DataPropertyName = "amount"
+        c_dgvSubbudget_3.HeaderText = "งบประมาณ"
+        Me.dgvSubbudget.Columns.Add(c_dgvSubbudget_3)
+        Dim c_dgvSubbudget_4 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "ColSubbalance"}
+        c_dgvSubbudget_4.DataPropertyName = "balance"
+        c_dgvSubbudget_4.HeaderText = "คงเหลือ"
+        Me.dgvSubbudget.Columns.Add(c_dgvSubbudget_4)
+        Me.dgvSubbudget.AutoGenerateColumns = False
+        Me.ColTcheck.HeaderText = ""
+        Me.ColTcheck.Width = 30
+        Me.ColTcheck.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
         Me.dgvBudget.Columns.Add(Me.ColTcheck)
-        Me.ColNo2.HeaderText = "No 2"
-        Me.ColNo2.DataPropertyName = "no2"
-        Me.dgvAPV.Columns.Add(Me.ColNo2)
-        Me.ColDOC.HeaderText = "DOC"
-        Me.ColDOC.DataPropertyName = "doc"
+        Me.ColNo2.HeaderText = "ลำดับ"
+        Me.dgvBudget.Columns.Add(Me.ColNo2)
+        Me.ColDOC.HeaderText = "เลขที่เอกสาร"
         Me.dgvBudget.Columns.Add(Me.ColDOC)
-        Me.Colactdate.HeaderText = "Colactdate"
-        Me.Colactdate.DataPropertyName = "actdate"
-        Me.dgvAPV.Columns.Add(Me.Colactdate)
-        Me.Colbalancestart.HeaderText = "Colbalancestart"
-        Me.Colbalancestart.DataPropertyName = "balancestart"
-        Me.dgvAPV.Columns.Add(Me.Colbalancestart)
-        Me.Colnote.HeaderText = "Colnote"
-        Me.Colnote.DataPropertyName = "note"
-        Me.dgvAPV.Columns.Add(Me.Colnote)
-        Me.Colrealamount.HeaderText = "Colrealamount"
-        Me.Colrealamount.DataPropertyName = "realamount"
-        Me.dgvAPV.Columns.Add(Me.Colrealamount)
-        Me.Colrealbalance.HeaderText = "Colrealbalance"
-        Me.Colrealbalance.DataPropertyName = "realbalance"
-        Me.dgvAPV.Columns.Add(Me.Colrealbalance)
-        Me.Coltempamount.HeaderText = "Coltempamount"
-        Me.Coltempamount.DataPropertyName = "tempamount"
-        Me.dgvAPV.Columns.Add(Me.Coltempamount)
-        Me.Coltempbalance.HeaderText = "Coltempbalance"
-        Me.Coltempbalance.DataPropertyName = "tempbalance"
-        Me.dgvAPV.Columns.Add(Me.Coltempbalance)
-        Me.Colfiledoc1.HeaderText = "Colfiledoc 1"
-        Me.Colfiledoc1.DataPropertyName = "filedoc1"
+        Me.Colactdate.HeaderText = "วันที่"
+        Me.dgvBudget.Columns.Add(Me.Colactdate)
+        Me.Colbalancestart.HeaderText = "ยอดตั้งต้น"
+        Me.dgvBudget.Columns.Add(Me.Colbalancestart)
+        Me.Colnote.HeaderText = "หมายเหตุ"
+        Me.dgvBudget.Columns.Add(Me.Colnote)
+        Me.Colrealamount.HeaderText = "จำนวนเงิน"
+        Me.dgvBudget.Columns.Add(Me.Colrealamount)
+        Me.Colrealbalance.HeaderText = "คงเหลือ"
+        Me.dgvBudget.Columns.Add(Me.Colrealbalance)
+        Me.Coltempamount.HeaderText = "จำนวนเงิน (จอง)"
+        Me.dgvBudget.Columns.Add(Me.Coltempamount)
+        Me.Coltempbalance.HeaderText = "คงเหลือ (จอง)"
+        Me.dgvBudget.Columns.Add(Me.Coltempbalance)
+        Me.Colfiledoc1.HeaderText = ""
+        Me.Colfiledoc1.Visible = False
         Me.dgvBudget.Columns.Add(Me.Colfiledoc1)
-        Me.Colfile1.HeaderText = "Colfile 1"
+        Me.Colfile1.Image = My.Resources.GridEdit16
+        Me.Colfile1.Width = 30
+        Me.Colfile1.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.Colfile1.HeaderText = ""
         Me.dgvBudget.Columns.Add(Me.Colfile1)
-        Me.ColBcheck.HeaderText = "Bcheck"
+        Me.ColBcheck.HeaderText = ""
+        Me.ColBcheck.Width = 30
+        Me.ColBcheck.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
         Me.dgvLend.Columns.Add(Me.ColBcheck)
-        Me.DataGridViewTextBoxColumn3.HeaderText = "Data Grid View Text Box Column 3"
-        Me.dgvAPV.Columns.Add(Me.DataGridViewTextBoxColumn3)
-        Me.ColDOC2.HeaderText = "DOC2"
-        Me.ColDOC2.DataPropertyName = "doc2"
+        Me.DataGridViewTextBoxColumn3.HeaderText = "ลำดับ"
+        Me.dgvLend.Columns.Add(Me.DataGridViewTextBoxColumn3)
+        Me.ColDOC2.HeaderText = "เลขที่เอกสาร"
         Me.dgvLend.Columns.Add(Me.ColDOC2)
-        Me.DataGridViewTextBoxColumn4.HeaderText = "Data Grid View Text Box Column 4"
-        Me.dgvAPV.Columns.Add(Me.DataGridViewTextBoxColumn4)
-        Me.Colbalancestart2.HeaderText = "Colbalancestart 2"
-        Me.Colbalancestart2.DataPropertyName = "balancestart2"
-        Me.dgvAPV.Columns.Add(Me.Colbalancestart2)
-        Me.DataGridViewTextBoxColumn9.HeaderText = "Data Grid View Text Box Column 9"
-        Me.dgvAPV.Columns.Add(Me.DataGridViewTextBoxColumn9)
-        Me.collendamount.HeaderText = "collendamount"
-        Me.collendamount.DataPropertyName = "lendamount"
+        Me.DataGridViewTextBoxColumn4.HeaderText = "วันที่"
+        Me.dgvLend.Columns.Add(Me.DataGridViewTextBoxColumn4)
+        Me.Colbalancestart2.HeaderText = "ยอดตั้งต้น"
+        Me.dgvLend.Columns.Add(Me.Colbalancestart2)
+        Me.DataGridViewTextBoxColumn9.HeaderText = "หมายเหตุ"
+        Me.dgvLend.Columns.Add(Me.DataGridViewTextBoxColumn9)
+        Me.collendamount.HeaderText = "จำนวนเงิน"
         Me.dgvLend.Columns.Add(Me.collendamount)
-        Me.DataGridViewTextBoxColumn11.HeaderText = "Data Grid View Text Box Column 11"
-        Me.dgvAPV.Columns.Add(Me.DataGridViewTextBoxColumn11)
-        Me.DataGridViewTextBoxColumn12.HeaderText = "Data Grid View Text Box Column 12"
-        Me.dgvAPV.Columns.Add(Me.DataGridViewTextBoxColumn12)
-        Me.DataGridViewTextBoxColumn13.HeaderText = "Data Grid View Text Box Column 13"
-        Me.dgvAPV.Columns.Add(Me.DataGridViewTextBoxColumn13)
-        Me.Colpayflag.HeaderText = "Colpayflag"
-        Me.Colpayflag.DataPropertyName = "payflag"
-        Me.dgvAPV.Columns.Add(Me.Colpayflag)
-        Me.ColTSTYPEID.HeaderText = "TSTYPEID"
-        Me.ColTSTYPEID.DataPropertyName = "tstypeid"
+        Me.DataGridViewTextBoxColumn11.HeaderText = "คงเหลือ"
+        Me.dgvLend.Columns.Add(Me.DataGridViewTextBoxColumn11)
+        Me.DataGridViewTextBoxColumn12.HeaderText = "จำนวนเงิน (จอง)"
+        Me.dgvLend.Columns.Add(Me.DataGridViewTextBoxColumn12)
+        Me.DataGridViewTextBoxColumn13.HeaderText = "คงเหลือ (จอง)"
+        Me.dgvLend.Columns.Add(Me.DataGridViewTextBoxColumn13)
+        Me.Colpayflag.HeaderText = "สถานะการคืน"
+        Me.Colpayflag.Visible = False
+        Me.dgvLend.Columns.Add(Me.Colpayflag)
+        Me.ColTSTYPEID.HeaderText = ""
+        Me.ColTSTYPEID.Visible = False
         Me.dgvLend.Columns.Add(Me.ColTSTYPEID)
-        Me.Colfiledoc2.HeaderText = "Colfiledoc 2"
-        Me.Colfiledoc2.DataPropertyName = "filedoc2"
+        Me.Colfiledoc2.HeaderText = ""
+        Me.Colfiledoc2.Visible = False
         Me.dgvLend.Columns.Add(Me.Colfiledoc2)
-        Me.Colfile2.HeaderText = "Colfile 2"
+        Me.Colfile2.Image = My.Resources.GridEdit16
+        Me.Colfile2.Width = 30
+        Me.Colfile2.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.Colfile2.HeaderText = ""
         Me.dgvLend.Columns.Add(Me.Colfile2)
+        Dim c_dgvAPV_0 As New System.Windows.Forms.DataGridViewCheckBoxColumn With {.Name = "ColAPVcheck"}
+        c_dgvAPV_0.HeaderText = ""
+        c_dgvAPV_0.Width = 30
+        c_dgvAPV_0.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.dgvAPV.Columns.Add(c_dgvAPV_0)
+        Dim c_dgvAPV_1 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "ColAPVNo"}
+        c_dgvAPV_1.HeaderText = "ลำดับ"
+        Me.dgvAPV.Columns.Add(c_dgvAPV_1)
+        Dim c_dgvAPV_2 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Colborcode"}
+        c_dgvAPV_2.DataPropertyName = "borcode"
+        c_dgvAPV_2.HeaderText = "เลขที่"
+        Me.dgvAPV.Columns.Add(c_dgvAPV_2)
+        Dim c_dgvAPV_3 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Coluborrower"}
+        c_dgvAPV_3.DataPropertyName = "uborrower"
+        c_dgvAPV_3.HeaderText = "ผู้ยืม"
+        Me.dgvAPV.Columns.Add(c_dgvAPV_3)
+        Dim c_dgvAPV_4 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Colulender"}
+        c_dgvAPV_4.DataPropertyName = "ulender"
+        c_dgvAPV_4.HeaderText = "ผู้ให้ยืม"
+        Me.dgvAPV.Columns.Add(c_dgvAPV_4)
+        Dim c_dgvAPV_5 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Colboramount"}
+        c_dgvAPV_5.DataPropertyName = "boramount"
+        c_dgvAPV_5.HeaderText = "จำนวนเงิน"
+        Me.dgvAPV.Columns.Add(c_dgvAPV_5)
+        Dim c_dgvAPV_6 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Colbordate"}
+        c_dgvAPV_6.DataPropertyName = "bordate"
+        c_dgvAPV_6.HeaderText = "วันที่"
+        Me.dgvAPV.Columns.Add(c_dgvAPV_6)
+        Dim c_dgvAPV_7 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Colstatus"}
+        c_dgvAPV_7.DataPropertyName = "status"
+        c_dgvAPV_7.HeaderText = "สถานะ"
+        Me.dgvAPV.Columns.Add(c_dgvAPV_7)
+        Dim c_dgvAPV_8 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Colborrower"}
+        c_dgvAPV_8.DataPropertyName = "borrower"
+        c_dgvAPV_8.HeaderText = ""
+        c_dgvAPV_8.Visible = False
+        Me.dgvAPV.Columns.Add(c_dgvAPV_8)
+        Dim c_dgvAPV_9 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Collender"}
+        c_dgvAPV_9.DataPropertyName = "lender"
+        c_dgvAPV_9.HeaderText = ""
+        c_dgvAPV_9.Visible = False
+        Me.dgvAPV.Columns.Add(c_dgvAPV_9)
+        Dim c_dgvAPV_10 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Colborid"}
+        c_dgvAPV_10.DataPropertyName = "borid"
+        c_dgvAPV_10.HeaderText = ""
+        c_dgvAPV_10.Visible = False
+        Me.dgvAPV.Columns.Add(c_dgvAPV_10)
+        Dim c_dgvAPV_11 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Colbortype"}
+        c_dgvAPV_11.DataPropertyName = "bortype"
+        c_dgvAPV_11.HeaderText = ""
+        c_dgvAPV_11.Visible = False
+        Me.dgvAPV.Columns.Add(c_dgvAPV_11)
+        Dim c_dgvAPV_12 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Colbortime"}
+        c_dgvAPV_12.DataPropertyName = "bortime"
+        c_dgvAPV_12.HeaderText = ""
+        c_dgvAPV_12.Visible = False
+        Me.dgvAPV.Columns.Add(c_dgvAPV_12)
+        Dim c_dgvAPV_13 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Colofficerid"}
+        c_dgvAPV_13.DataPropertyName = "officerid"
+        c_dgvAPV_13.HeaderText = ""
+        c_dgvAPV_13.Visible = False
+        Me.dgvAPV.Columns.Add(c_dgvAPV_13)
+        Dim c_dgvAPV_14 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Colborstatus"}
+        c_dgvAPV_14.DataPropertyName = "borstatus"
+        c_dgvAPV_14.HeaderText = ""
+        c_dgvAPV_14.Visible = False
+        Me.dgvAPV.Columns.Add(c_dgvAPV_14)
+        Dim c_dgvAPV_15 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Colpayflag"}
+        c_dgvAPV_15.DataPropertyName = "payflag"
+        c_dgvAPV_15.HeaderText = ""
+        c_dgvAPV_15.Visible = False
+        Me.dgvAPV.Columns.Add(c_dgvAPV_15)
+        Me.dgvAPV.AutoGenerateColumns = False
         pnlBackground.Controls.Add(Me.TabControl1)
         pnlBackground.Controls.Add(pnlLeft)
         Me.ClientSize = New Size(1100, 700)
