@@ -6,6 +6,8 @@
 ''' </summary>
 Public Module ComboValue
     Public Sub SelectValue(ByVal list As ListControl, ByVal value As Object)
+        ' An enum member selects the item of its number, as .NET converts it.
+        If TypeOf value Is [Enum] Then value = Convert.ChangeType(value, [Enum].GetUnderlyingType(value.GetType))
         Dim cm As CurrencyManager = Nothing
         If value IsNot Nothing AndAlso list.DataSource IsNot Nothing AndAlso list.BindingContext IsNot Nothing AndAlso list.ValueMember <> "" Then
             cm = TryCast(list.BindingContext(list.DataSource), CurrencyManager)

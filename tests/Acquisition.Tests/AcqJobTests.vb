@@ -33,6 +33,54 @@ Public Class AcqJobTests
         Throw New MissingMemberException(owner.GetType.Name, name)
     End Function
 
+    ''' <summary>
+    ''' Runs action as the officer would click through it: each message box is answered with the
+    ''' button answer, each other dialog that opens is handed to handlers(its type name) (closed
+    ''' with OK when none is given). Returns the messages and dialog names seen. The answers are
+    ''' posted (BeginInvoke), so a dialog opened by an answer is seen too.
+    ''' </summary>
+    Private Shared Function Run(answer As String, action As Action, Optional handlers As Dictionary(Of String, Action(Of Form)) = Nothing) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim done As New HashSet(Of Form)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                   If f Is BelsaVik.PublicVar.MainForm OrElse Not f.Visible OrElse Not f.Modal OrElse done.Contains(f) Then Continue For
+                                   done.Add(f)
+                                   Dim dialog = f
+                                   If f.GetType.FullName.Contains("MessageBox") Then
+                                       Dim text = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                       seen.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
+                                       Dim buttons = f.Controls.OfType(Of Button).ToList
+                                       Dim b = If(buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = answer), buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = "OK"))
+                                       f.BeginInvoke(New Action(Sub() If b IsNot Nothing Then b.PerformClick() Else dialog.Close()))
+                                   Else
+                                       seen.Add(f.GetType.Name)
+                                       Dim handle As Action(Of Form) = Nothing
+                                       If handlers Is Nothing OrElse Not handlers.TryGetValue(f.GetType.Name, handle) Then handle = Sub(x) x.DialogResult = DialogResult.OK
+                                       f.BeginInvoke(New Action(Sub() handle(dialog)))
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Return seen
+    End Function
+
+    ''' <summary>Makes the grid row whose column holds value the current row.</summary>
+    Private Shared Sub Choose(grid As DataGridView, column As String, value As String)
+        ' A bound grid may hold the field in its rows without showing it as a column.
+        Dim valueOf = Function(r As DataGridViewRow) If(grid.Columns.Contains(column), CStr(r.Cells(column).Value), Convert.ToString(DirectCast(r.DataBoundItem, DataRowView)(column)))
+        Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) valueOf(r) = value)
+        grid.CurrentCell = row.Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+    End Sub
+
+
     ''' <summary>Opens the node's screen; fails on any message it shows while opening.</summary>
     Private Function Open(node As String) As Form
         Dim form As Form = Nothing
@@ -65,6 +113,70 @@ Public Class AcqJobTests
         form.Close()
         Return asked
     End Function
+
+    <Fact>
+    Public Sub A01_DashboardCountsTheWaitingTasksAndOpensTheirScreens()
+        Dim dash = DirectCast(Open("dashboard"), BelsaVik.ItfDash)
+        Dim tasks = dash.getTaskList
+        Assert.Equal(Scalar("select count(*) from lib_acqsuggestion where sgstatus = 0"), tasks(0).Amount)
+        Session.Answering("OK", Sub() dash.CallForm(4))
+        Assert.Equal("FrmQuotation", BelsaVik.PublicVar.MainForm.ActiveMdiChild.GetType.Name)
+        BelsaVik.PublicVar.MainForm.ActiveMdiChild.Close()
+    End Sub
+
+    <Fact>
+    Public Sub A03_KeywordFindsTheSuggestionAndTheCatalogueRecord()
+        Dim form = Open("ResourceRecord")
+        Dim asked = Session.Answering("OK", Sub() Session.Raise(form, "btSearch_Click", Nothing, EventArgs.Empty))
+        Assert.Equal({"โปรดระบุคำค้น"}, asked)
+        Session.Find(Of TextBox)(form, "tbxKeyword").Text = "ประวัติศาสตร์การพิมพ์"
+        Global.Acquisition.ComboValue.SelectValue(Session.Find(Of ComboBox)(form, "cbbLocation"), 1)
+        asked = Session.Answering("OK", Sub() Session.Raise(form, "btSearch_Click", Nothing, EventArgs.Empty))
+        Assert.True(Session.Find(Of DataGridView)(form, "dgvDb").Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells("ColDbBIBID").Value) = "b00000100"), String.Join(" | ", asked) & Session.Find(Of DataGridView)(form, "dgvDb").Rows.Count)
+        Assert.Equal(1, Session.Find(Of DataGridView)(form, "dgvWeb").Rows.Count)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub A05_BudgetTransactionsListedAndSearchAsksForTheUnit()
+        Dim form = Open("ACQTRANSAC")
+        Dim grid = Session.Find(Of DataGridView)(form, "dgvTransac")
+        Assert.Equal(CInt(Scalar("select count(*) from lib_acqrectransac")), grid.Rows.Count)
+        Dim asked = Session.Answering("OK", Sub() Session.Raise(form, "btnSearch_Click", Nothing, EventArgs.Empty))
+        Assert.Contains("กรุณากำหนด BudgetUnit", asked)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub A07_NewBudgetSavedOnceAndItsCodeRefusedTwice()
+        Dim form = Open("SetBudgetPolicy")
+        Dim fill = New Dictionary(Of String, Action(Of Form)) From {{"DlgManageBudget", Sub(d)
+                                                                                         Session.Find(Of TextBox)(d, "tbxBCODE").Text = "FY2571"
+                                                                                         Session.Find(Of TextBox)(d, "tbxBNAME").Text = "งบประมาณประจำปี 2571"
+                                                                                         Session.Raise(d, "BtSave_Click", Nothing, EventArgs.Empty)
+                                                                                         If d.Visible Then d.Close()
+                                                                                     End Sub}}
+        Run("OK", Sub() Session.Raise(form, "SBaddBudget_Click", Nothing, EventArgs.Empty), fill)
+        Assert.Equal("1", Scalar("select count(*) from lib_acqrecbudget where budgetcode = 'FY2571' and status = 1"))
+        Dim asked = Run("OK", Sub() Session.Raise(form, "SBaddBudget_Click", Nothing, EventArgs.Empty), fill)
+        Assert.Contains("The same BudgetName Or BudgetCode in the system.", asked)
+        Assert.Equal("1", Scalar("select count(*) from lib_acqrecbudget where budgetcode = 'FY2571'"))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub A09_ProcessStatusActivatedTakesTheNextOrder()
+        Dim form = Open("SetProcessPolicy")
+        Dim grid = Session.Find(Of DataGridView)(form, "dgvNonActive")
+        Dim asked = Session.Answering("OK", Sub() Session.Raise(form, "btnActive_Click", Nothing, EventArgs.Empty))
+        Assert.Equal({"Please Select Row in Table Non Active"}, asked)
+        For Each r As DataGridViewRow In grid.Rows
+            r.Cells("ColNAChecked").Value = CStr(r.Cells("ColNAProcessID").Value) = "5"
+        Next
+        Session.Answering("OK", Sub() Session.Raise(form, "btnActive_Click", Nothing, EventArgs.Empty))
+        Assert.Equal("1|5", Scalar("select concat(concat(activestatus, '|'), orderid) from lib_acqrecprocess where processid = 5"))
+        form.Close()
+    End Sub
 
     <Fact>
     Public Sub A10_SuggestionSentToAcquisitionBecomesATitleWaitingForSelection()
