@@ -244,4 +244,49 @@ Public Class SerialJobTests
         Assert.Contains(Session.Find(Of DataGridView)(claim, "dtgSearch").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ColCChkID").Value) = "6")
         claim.Close()
     End Sub
+
+    ''' <summary>
+    ''' E07: the dashboard the home window creates from the module counts the late issues (one more
+    ''' falls late) and opens the claims from their row.
+    ''' </summary>
+    <Fact>
+    Public Sub TheDashboardCountsLateIssuesAndOpensTheClaims()
+        db.Execute("update lib_srlcheckin set checkstatus=30 where checkinid=9")
+        Dim asm = GetType(SerialControl.FrmMenu).Assembly
+        Dim dash = DirectCast(Activator.CreateInstance(asm.GetType(asm.GetName.Name & ".FrmDash")), BelsaVik.ItfDash)
+        dash.loadTask()
+        Dim late = dash.getTaskList()(3)
+        Assert.Equal(Scalar("select count(*) from lib_srlcheckin where checkstatus=30"), late.Amount)
+        dash.CallForm(late.RowID)
+        Dim claim = BelsaVik.PublicVar.MainForm.ActiveMdiChild
+        Assert.IsType(Of SerialControl.FrmMainClaim)(claim)
+        Assert.Contains(Session.Find(Of DataGridView)(claim, "dgvdata").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ColVdID").Value) = "5")
+        claim.Close()
+    End Sub
+
+    ''' <summary>
+    ''' E08: the screens cataloguing opens by reflection: the check-in of a journal's holding
+    ''' (ItfMainCheckin, as the MARC editor's menu does) lists its issues, and a copy of the journal
+    ''' registered through ItfSrlItem (as the item list does), refused without a barcode, is stored.
+    ''' </summary>
+    <Fact>
+    Public Sub CataloguingOpensTheCheckInAndRegistersACopy()
+        Dim asm = GetType(SerialControl.FrmMenu).Assembly
+        Dim checkin = DirectCast(Activator.CreateInstance(asm.GetType(asm.GetName.Name & ".FrmMainCheckin")), BelsaVik.ItfMainCheckin).getForm("7002", "h00000001", BelsaVik.SerialMode.Control)
+        checkin.MdiParent = BelsaVik.PublicVar.MainForm
+        checkin.Show()
+        Dim grid = Session.Find(Of TabPage)(checkin, "T3").Controls.OfType(Of SerialControl.MCheckin).Single
+        Assert.Contains(Session.Find(Of DataGridView)(grid, "dtgCheck").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ColChk").Value) = "7")
+        checkin.Close()
+        Dim item = DirectCast(Activator.CreateInstance(asm.GetType(asm.GetName.Name & ".FrmSrlItem")), BelsaVik.ItfSrlItem).getForm("7002", "", "", "", BelsaVik.OpenMode.Add)
+        item.Show()
+        Dim said = Session.Answering("OK", Sub() Session.Raise(item, "btnSuccess_Click", Nothing, EventArgs.Empty))
+        Assert.Contains(said, Function(m) m.Contains("กรุณาระบุบาร์โค้ด"))
+        Session.Find(Of TextBox)(item, "txtBarcode").Text = "S0000123"
+        Session.Find(Of TextBox)(item, "txtVolume").Text = "12(2567)"
+        said = Session.Answering("OK", Sub() Session.Raise(item, "btnSuccess_Click", Nothing, EventArgs.Empty))
+        Assert.True(item.DialogResult = DialogResult.OK, String.Join(" | ", said))
+        Assert.Equal("7002", Scalar("select bibid from lib_item where barcode='S0000123'"))
+        item.Close()
+    End Sub
 End Class
