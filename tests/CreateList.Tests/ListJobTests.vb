@@ -72,6 +72,75 @@ Public Class ListJobTests
         form.Close()
     End Sub
 
+    ''' <summary>The records of a review file, sent from the global update's review-file tab to its commands.</summary>
+    Private Function SentToCommands(form As Form, rvfid As String) As Form
+        Dim search = Session.Find(Of Form)(form, "FrmGBSearchRvf")
+        Dim types = Session.Find(Of ToolStrip)(search, "tscRvf").Items.OfType(Of ToolStripComboBox).First
+        types.ComboBox.SelectedValue = types.ComboBox.Items.Cast(Of DataRowView).First(Function(r) CInt(r("typeid")) = 1)("typeid")
+        Dim files = Session.Find(Of DataGridView)(search, "dgvRvf")
+        files.CurrentCell = files.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColRvfID").Value) = rvfid).Cells("ColRvfName")
+        Session.Raise(search, "tsbViewRvf_Click", Nothing, EventArgs.Empty)
+        Session.Raise(search, "btnSend_Click", Nothing, EventArgs.Empty)
+        Return Session.Find(Of Form)(form, "FrmGbCommand")
+    End Function
+
+    ''' <summary>Previews the general command on the bibs' language and runs it; returns the messages.</summary>
+    Private Function LanguageChanged(command As Form, commandName As String, value As String) As List(Of String)
+        Dim general = Session.Find(Of ucCommandGeneral)(command, "ucCommandGeneral")
+        Dim fields = Session.Find(Of ComboBox)(general, "cmbField")
+        fields.SelectedItem = fields.Items.Cast(Of DataRowView).First(Function(r) CStr(r("listfieldname")) = "Language")
+        Dim commands = Session.Find(Of ComboBox)(general, "cmbCommand")
+        commands.SelectedItem = commands.Items.Cast(Of DataRowView).First(Function(r) CStr(r("cmdname")) = commandName)
+        Session.Find(Of TextBox)(general, "txtValue1").Text = value
+        Session.Raise(general, "btnPreview_Click", Nothing, EventArgs.Empty)
+        Return Session.Answering("OK", Sub() Session.Raise(command, "btnUpdate_Click", Nothing, EventArgs.Empty))
+    End Function
+
+    <Fact>
+    Public Sub T03_GlobalUpdateChangesTheReviewFilesRecordsAndKeepsTheirOldValues()
+        Dim word As String = "Gb" & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim bibs = TitledBibs(word)
+        For Each b In bibs
+            db.Execute("update lib_bibinfo set lang='eng' where bibid=:b", New SQLParam(":b", b))
+        Next
+        Dim rvfid = SavedReviewFile(word)(1)
+        Dim form = Session.OpenFromMenu(New FrmMenu(False), "mnuGlobalUpdate")
+        Dim command = SentToCommands(form, rvfid)
+        Assert.Equal({"ปรับปรุงข้อมูลเสร็จสิ้น"}, LanguageChanged(command, "Add to end of field", "-x"))
+        Assert.Equal({"eng-x", "eng-x", "eng"}, bibs.Select(Function(b) Scalar("select lang from lib_bibinfo where bibid=:b", New SQLParam(":b", b))))
+        Dim gbid = Scalar("select max(gbid) from lib_gb")
+        Assert.Equal("2", Scalar("select count(*) from lib_gbdata where gbid=:g and gbpredata='eng' and gbpostdata='eng-x'", New SQLParam(":g", gbid)))
+        Session.Raise(command, "btnResult_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(2, Session.Find(Of DataGridView)(Session.Find(Of Form)(form, "FrmGbResult"), "dgvSuccess").Rows.Count)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub T04_RollbackRestoresTheBatchsRecords()
+        Dim word As String = "Rb" & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim bibs = TitledBibs(word)
+        For Each b In bibs
+            db.Execute("update lib_bibinfo set lang='eng' where bibid=:b", New SQLParam(":b", b))
+        Next
+        Dim update = Session.OpenFromMenu(New FrmMenu(False), "mnuGlobalUpdate")
+        LanguageChanged(SentToCommands(update, SavedReviewFile(word)(1)), "Change field", "tha")
+        update.Close()
+        Dim gbid = Scalar("select max(gbid) from lib_gb")
+        Assert.Equal("tha", Scalar("select lang from lib_bibinfo where bibid=:b", New SQLParam(":b", bibs(0))))
+
+        Dim form = Session.OpenFromMenu(New FrmMenu(False), "mnuRollback")
+        Dim types = Session.Find(Of ToolStrip)(form, "tscRvf").Items.OfType(Of ToolStripComboBox).First
+        types.ComboBox.SelectedValue = types.ComboBox.Items.Cast(Of DataRowView).First(Function(r) CInt(r("typeid")) = 1)("typeid")
+        Dim batches = Session.Find(Of DataGridView)(form, "dgvGBTransac")
+        Dim row = batches.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("colgbid").Value) = gbid)
+        Session.Raise(form, "dgvGBTransac_CellClick", batches, New DataGridViewCellEventArgs(batches.Columns("colgbview").Index, row.Index))
+        Assert.Equal(2, Session.Find(Of DataGridView)(form, "dgvRbRecords").Rows.Count)
+        Assert.Equal({"ปรับปรุงข้อมูลเสร็จสิ้น"}, Session.Answering("OK", Sub() Session.Raise(form, "btnUpdate_Click", Nothing, EventArgs.Empty)))
+        Assert.Equal({"eng", "eng", "eng"}, bibs.Select(Function(b) Scalar("select lang from lib_bibinfo where bibid=:b", New SQLParam(":b", b))))
+        Assert.Equal("1", Scalar("select gbrollbackst from lib_gb where gbid=:g", New SQLParam(":g", gbid)))
+        form.Close()
+    End Sub
+
     <Fact>
     Public Sub T01_ListFindsTheRecordsAndIsSavedWithItsReviewFile()
         Dim word As String = "Crl" & Guid.NewGuid.ToString("N").Substring(0, 6)
