@@ -77,7 +77,7 @@ Public Class DlgSelectType
                 cbbSelected.DataSource = dbType
                 ' Only this mode and language restore an earlier choice.
                 If Not _SelectTypeID Is Nothing Then
-                    SelectValue(cbbSelected, _SelectTypeID)
+                    cbbSelected.SelectedValue = _SelectTypeID
                 End If
 
             Case "SetSheet"
@@ -98,7 +98,7 @@ Public Class DlgSelectType
                 cbbSelected.ValueMember = "LANGCODE"
                 cbbSelected.DataSource = dbType
                 If Not SelectLangCode Is Nothing Then
-                    SelectValue(cbbSelected, SelectLangCode)
+                    cbbSelected.SelectedValue = SelectLangCode
                 End If
 
             Case "SetLocation"

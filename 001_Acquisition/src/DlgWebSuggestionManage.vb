@@ -75,9 +75,9 @@ Public Class DlgWebSuggestionManage
             tbxauthor.Text = dr("SGAUTHOR").ToString
             tbxisn.Text = dr("SGISBN").ToString
             If dr("LANGCODE").ToString() <> "" Then
-                SelectValue(cbbLanguage, dr("LANGCODE").ToString)
+                cbbLanguage.SelectedValue = dr("LANGCODE").ToString
             Else
-                SelectValue(cbbLanguage, "-1")
+                cbbLanguage.SelectedValue = "-1"
             End If
             tbxpublisher.Text = dr("VDNAMETH").ToString
             tbxyear.Text = dr("SGYEAR").ToString
@@ -94,15 +94,15 @@ Public Class DlgWebSuggestionManage
             Try
                 ' A blank or non-numeric location id makes CInt throw, and the catch sets -1
                 ' instead.
-                SelectValue(cbbLocation, CInt(dr("LOCATIONID").ToString()))
+                cbbLocation.SelectedValue = CInt(dr("LOCATIONID").ToString())
             Catch ex As Exception
-                SelectValue(cbbLocation, -1)
+                cbbLocation.SelectedValue = -1
             End Try
 
             Try
-                SelectValue(cbbPrio, CInt(dr("prioid").ToString()))
+                cbbPrio.SelectedValue = CInt(dr("prioid").ToString())
             Catch ex As Exception
-                SelectValue(cbbPrio, -1)
+                cbbPrio.SelectedValue = -1
             End Try
             tbxreason.Text = dr("SGREASON").ToString
             If dr("SGPRICE").ToString() <> "" Then

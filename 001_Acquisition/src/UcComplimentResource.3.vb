@@ -176,19 +176,19 @@ Partial Public Class UcComplimentResource
                                 ' An empty vdid or SGPUBLISHER selects the item whose value is
                                 ' "9999".
                                 If dt.Rows(i)("vdid").ToString = "" Then
-                                    SelectValue(obj.cmbDoner, "9999")
+                                    obj.cmbDoner.SelectedValue = "9999"
                                 Else
-                                    SelectValue(obj.cmbDoner, dt.Rows(i)("vdid").ToString)
+                                    obj.cmbDoner.SelectedValue = dt.Rows(i)("vdid").ToString
                                 End If
 
                                 If dt.Rows(i)("SGPUBLISHER").ToString = "" Then
-                                    SelectValue(obj.cmbPublisher, "9999")
+                                    obj.cmbPublisher.SelectedValue = "9999"
                                 Else
-                                    SelectValue(obj.cmbPublisher, dt.Rows(i)("SGPUBLISHER").ToString)
+                                    obj.cmbPublisher.SelectedValue = dt.Rows(i)("SGPUBLISHER").ToString
                                 End If
 
-                                SelectValue(obj.cmbLanguage, dt.Rows(i)("langcode").ToString)
-                                SelectValue(obj.cmbPriority, dt.Rows(i)("PRIOID").ToString)
+                                obj.cmbLanguage.SelectedValue = dt.Rows(i)("langcode").ToString
+                                obj.cmbPriority.SelectedValue = dt.Rows(i)("PRIOID").ToString
                                 obj.txtQuantity.Text = dt.Rows(i)("sgquantity").ToString
                                 obj.txtReason.Text = dt.Rows(i)("sgREASON").ToString
                             End If
@@ -230,23 +230,23 @@ Partial Public Class UcComplimentResource
                                 objMap.txtYear.Text = dt.Rows(i)("sgYEAR").ToString
 
                                 If dt.Rows(i)("vdid").ToString = "" Then
-                                    SelectValue(objMap.cmbDoner, "9999")
+                                    objMap.cmbDoner.SelectedValue = "9999"
                                 Else
-                                    SelectValue(objMap.cmbDoner, dt.Rows(i)("vdid").ToString)
+                                    objMap.cmbDoner.SelectedValue = dt.Rows(i)("vdid").ToString
                                 End If
 
                                 If dt.Rows(i)("SGPUBLISHER").ToString = "" Then
-                                    SelectValue(objMap.cmbPublisher, "9999")
+                                    objMap.cmbPublisher.SelectedValue = "9999"
                                 Else
-                                    SelectValue(objMap.cmbPublisher, dt.Rows(i)("SGPUBLISHER").ToString)
+                                    objMap.cmbPublisher.SelectedValue = dt.Rows(i)("SGPUBLISHER").ToString
                                 End If
 
-                                SelectValue(objMap.cmbLanguage, dt.Rows(i)("langcode").ToString)
-                                SelectValue(objMap.cmbPriority, dt.Rows(i)("PRIOID").ToString)
+                                objMap.cmbLanguage.SelectedValue = dt.Rows(i)("langcode").ToString
+                                objMap.cmbPriority.SelectedValue = dt.Rows(i)("PRIOID").ToString
                                 objMap.txtQuantity.Text = dt.Rows(i)("sgquantity").ToString
                                 objMap.txtReason.Text = dt.Rows(i)("sgREASON").ToString
                                 objMap.txtSystem.Text = dt.Rows(i)("systemrequire").ToString
-                                SelectValue(objMap.cmbType, dt.Rows(i)("mediatype").ToString)
+                                objMap.cmbType.SelectedValue = dt.Rows(i)("mediatype").ToString
 
                             End If
                         Next
@@ -281,21 +281,21 @@ Partial Public Class UcComplimentResource
                                 obj.txtUnit.Text = dt.Rows(i)("UNIT").ToString
                                 obj.txtYear.Text = dt.Rows(i)("sgYEAR").ToString
                                 If dt.Rows(i)("vdid").ToString = "" Then
-                                    SelectValue(obj.cmbDoner, "9999")
+                                    obj.cmbDoner.SelectedValue = "9999"
                                 Else
-                                    SelectValue(obj.cmbDoner, dt.Rows(i)("vdid").ToString)
+                                    obj.cmbDoner.SelectedValue = dt.Rows(i)("vdid").ToString
                                 End If
                                 If dt.Rows(i)("SGPUBLISHER").ToString = "" Then
-                                    SelectValue(obj.cmbPublisher, "9999")
+                                    obj.cmbPublisher.SelectedValue = "9999"
                                 Else
-                                    SelectValue(obj.cmbPublisher, dt.Rows(i)("SGPUBLISHER").ToString)
+                                    obj.cmbPublisher.SelectedValue = dt.Rows(i)("SGPUBLISHER").ToString
                                 End If
-                                SelectValue(obj.cmbLanguage, dt.Rows(i)("langcode").ToString)
-                                SelectValue(obj.cmbPriority, dt.Rows(i)("PRIOID").ToString)
+                                obj.cmbLanguage.SelectedValue = dt.Rows(i)("langcode").ToString
+                                obj.cmbPriority.SelectedValue = dt.Rows(i)("PRIOID").ToString
                                 obj.txtQuantity.Text = dt.Rows(i)("sgquantity").ToString
                                 obj.txtReason.Text = dt.Rows(i)("sgREASON").ToString
                                 obj.txtSystem.Text = dt.Rows(i)("systemrequire").ToString
-                                SelectValue(obj.cmbType, dt.Rows(i)("mediatype").ToString)
+                                obj.cmbType.SelectedValue = dt.Rows(i)("mediatype").ToString
                             End If
                         Next
                 End Select

@@ -212,9 +212,8 @@ Partial Public Class FrmPTRenew
         End Try
     End Function
     Private Sub dgvExpired_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvExpired.CellDoubleClick
-        ' The tab is shown first: Mono shows no text set in a tab page's boxes before their first showing.
-        TabControl1.SelectedIndex = 2
         txtUserCode.Text = dgvExpired.Item("colUsercode", e.RowIndex).Value.ToString
+        TabControl1.SelectedIndex = 2
         ' The user is loaded only when the code resolves to a non-empty id.
         userid = PTUser.getUserid(txtUserCode.Text)
         If userid <> "" Then
@@ -390,9 +389,8 @@ Partial Public Class FrmPTRenew
 #End Region
 
     Private Sub dgvWillExpire_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvWillExpire.CellDoubleClick
-        ' The tab is shown first: Mono shows no text set in a tab page's boxes before their first showing.
-        TabControl1.SelectedIndex = 2
         txtUserCode.Text = dgvWillExpire.Item("colWUsercode", e.RowIndex).Value.ToString
+        TabControl1.SelectedIndex = 2
         userid = PTUser.getUserid(txtUserCode.Text)
         If userid <> "" Then
             LoadUser()

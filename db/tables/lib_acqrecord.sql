@@ -1,7 +1,6 @@
--- acqrecid is numbered by the database where an insert gives none (as the program inserts new rows).
 CREATE TABLE lib_acqrecord (
     acqreccode VARCHAR2(255),
-    acqrecid INT AUTO_INCREMENT,
+    acqrecid NUMBER,
     acqrecstatusid NUMBER,
     acqrectypeid NUMBER,
     isbnissn VARCHAR2(255),
@@ -34,6 +33,5 @@ CREATE TABLE lib_acqrecord (
     unitid NUMBER,
     userid NUMBER,
     vdid NUMBER,
-    year NUMBER,
-    KEY (acqrecid)
+    year NUMBER
 );

@@ -1,4 +1,3 @@
--- acqtransacid is numbered by the database where an insert gives none (as the program inserts new rows).
 CREATE TABLE lib_acqrectransac (
     acqitemid NUMBER,
     actid NUMBER,
@@ -14,7 +13,6 @@ CREATE TABLE lib_acqrectransac (
     transacdate VARCHAR2(30),
     transactime VARCHAR2(30),
     unitid NUMBER,
-    acqtransacid INT AUTO_INCREMENT,
-    reftransacid NUMBER,
-    KEY (acqtransacid)
+    acqtransacid NUMBER,
+    reftransacid NUMBER
 );

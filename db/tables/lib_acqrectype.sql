@@ -1,6 +1,5 @@
--- acqrectypeid is numbered by the database where an insert gives none (as the program inserts new rows).
 CREATE TABLE lib_acqrectype (
-    acqrectypeid INT AUTO_INCREMENT,
+    acqrectypeid NUMBER,
     continueflag NUMBER,
     description CLOB,
     dupcheckfield VARCHAR2(255),
@@ -10,6 +9,5 @@ CREATE TABLE lib_acqrectype (
     presetleader VARCHAR2(255),
     rectypenameeng VARCHAR2(255),
     rectypenamethai VARCHAR2(255),
-    slashbudgetflag NUMBER,
-    KEY (acqrectypeid)
+    slashbudgetflag NUMBER
 );

@@ -5,7 +5,7 @@ CREATE TABLE lib_invbookcase (
     floorid NUMBER,
     invbcid NUMBER,
     invbcname VARCHAR2(255),
-    invbcstatus NUMBER DEFAULT 1,
+    invbcstatus NUMBER,
     itemclassid NUMBER,
     language VARCHAR2(255),
     mappath VARCHAR2(255)

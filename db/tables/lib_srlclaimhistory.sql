@@ -1,5 +1,5 @@
 CREATE TABLE lib_srlclaimhistory (
-    claimlstid VARCHAR2(20),
+    claimlstid NUMBER,
     dateact VARCHAR2(30),
     locationid NUMBER,
     officerid NUMBER,

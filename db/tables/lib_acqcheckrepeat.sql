@@ -1,0 +1,3 @@
+CREATE TABLE lib_acqcheckrepeat (
+    bibid VARCHAR2(50)
+);
