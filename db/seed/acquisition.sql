@@ -235,8 +235,8 @@ insert into lib_pinrole (officerid, pinid, pinorder, title) values (1, 101, 101,
 -- Patrons who suggest titles (member id = user id, as the gift list joins them), and the patron
 -- account of the officer admin (member 1), where the officer's location is read.
 insert into lib_ptmember (memberid, prefixid, fnamethai, lnamethai, fnameeng, lnameeng, email, mobile) values (2001, 1, 'วิชัย', 'สอนดี', 'Wichai', 'Sondee', 'wichai@elverix.local', '0820000001'), (2002, 1, 'มาลี', 'ใฝ่รู้', 'Malee', 'Fairu', 'malee@elverix.local', '0820000002');
-insert into lib_ptuser (userid, memberid, barcode, usercode, pttypeid, locationid, userstatus, locked, startdate, expiredate, currentdeposit, ddlocationid)
-  select 2001, 2001, 'P2001', 'P2001', 1, 1, 1, 0, '25600101', '25991231', 0, 0 from dual
-  union all select 2002, 2002, 'P2002', 'P2002', 1, 1, 1, 0, '25600101', '25991231', 0, 0 from dual
-  union all select 2000, 1, 'S0001', 'S0001', 1, 1, 1, 0, '25600101', '25991231', 0, 0 from dual;
+insert into lib_ptuser (userid, memberid, barcode, usercode, pttypeid, locationid, userstatus, locked, priority, startdate, expiredate, currentdeposit, ddlocationid)
+  select 2001, 2001, 'P2001', 'P2001', 1, 1, 1, 0, 0, '25600101', '25991231', 0, 0 from dual
+  union all select 2002, 2002, 'P2002', 'P2002', 1, 1, 1, 0, 0, '25600101', '25991231', 0, 0 from dual
+  union all select 2000, 1, 'S0001', 'S0001', 1, 1, 1, 0, 0, '25600101', '25991231', 0, 0 from dual;
 insert into lib_acqlocationresp (locationid, officerid) values (1, 1);
