@@ -214,7 +214,7 @@ Partial Class FrmAddArticles
         Me.dgvAllidx.AllowUserToDeleteRows = False
         Me.dgvAllidx.AllowUserToResizeRows = False
         DataGridViewCellStyle4.BackColor = System.Drawing.Color.AliceBlue
-        DataGridViewCellStyle4.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        DataGridViewCellStyle4.ForeColor = System.Drawing.SystemColors.ControlText
         Me.dgvAllidx.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle4
         Me.dgvAllidx.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
         Me.dgvAllidx.BackgroundColor = System.Drawing.SystemColors.Window
@@ -232,7 +232,7 @@ Partial Class FrmAddArticles
         Me.dgvAllidx.Name = "dgvAllidx"
         Me.dgvAllidx.RowHeadersVisible = False
         DataGridViewCellStyle6.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
-        DataGridViewCellStyle6.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        DataGridViewCellStyle6.ForeColor = System.Drawing.SystemColors.ControlText
         Me.dgvAllidx.RowsDefaultCellStyle = DataGridViewCellStyle6
         Me.dgvAllidx.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         '

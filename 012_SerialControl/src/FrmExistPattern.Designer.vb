@@ -180,7 +180,7 @@ Partial Class FrmExistPattern
         Me.dgvPattern.AllowUserToResizeRows = False
         DataGridViewCellStyle1.BackColor = System.Drawing.Color.AliceBlue
         DataGridViewCellStyle1.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
-        DataGridViewCellStyle1.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        DataGridViewCellStyle1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.dgvPattern.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
         Me.dgvPattern.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.dgvPattern.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
@@ -205,7 +205,7 @@ Partial Class FrmExistPattern
         '
         resources.ApplyResources(Me.cmdDel, "cmdDel")
         Me.cmdDel.BackColor = System.Drawing.SystemColors.Control
-        Me.cmdDel.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.cmdDel.ForeColor = System.Drawing.SystemColors.ControlText
         Me.cmdDel.Name = "cmdDel"
         Me.cmdDel.UseVisualStyleBackColor = False
         '
@@ -221,7 +221,7 @@ Partial Class FrmExistPattern
         '
         resources.ApplyResources(Me.cmdCancel, "cmdCancel")
         Me.cmdCancel.BackColor = System.Drawing.SystemColors.Control
-        Me.cmdCancel.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.cmdCancel.ForeColor = System.Drawing.SystemColors.ControlText
         Me.cmdCancel.Name = "cmdCancel"
         Me.cmdCancel.UseVisualStyleBackColor = False
         '
@@ -229,7 +229,7 @@ Partial Class FrmExistPattern
         '
         resources.ApplyResources(Me.cmdOK, "cmdOK")
         Me.cmdOK.BackColor = System.Drawing.SystemColors.Control
-        Me.cmdOK.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.cmdOK.ForeColor = System.Drawing.SystemColors.ControlText
         Me.cmdOK.Name = "cmdOK"
         Me.cmdOK.UseVisualStyleBackColor = False
         '

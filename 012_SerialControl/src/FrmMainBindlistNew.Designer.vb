@@ -258,7 +258,7 @@ Partial Class FrmMainBindlistNew
     'ToolStripLabel4
     '
     Me.ToolStripLabel4.BackColor = System.Drawing.SystemColors.Control
-    Me.ToolStripLabel4.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+    Me.ToolStripLabel4.ForeColor = System.Drawing.SystemColors.ControlText
     Me.ToolStripLabel4.Name = "ToolStripLabel4"
     resources.ApplyResources(Me.ToolStripLabel4, "ToolStripLabel4")
     '
@@ -273,7 +273,7 @@ Partial Class FrmMainBindlistNew
     'ToolStripLabel5
     '
     Me.ToolStripLabel5.BackColor = System.Drawing.SystemColors.Control
-    Me.ToolStripLabel5.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+    Me.ToolStripLabel5.ForeColor = System.Drawing.SystemColors.ControlText
     Me.ToolStripLabel5.Name = "ToolStripLabel5"
     resources.ApplyResources(Me.ToolStripLabel5, "ToolStripLabel5")
     '
@@ -531,7 +531,7 @@ Partial Class FrmMainBindlistNew
     'ToolStripLabel1
     '
     Me.ToolStripLabel1.BackColor = System.Drawing.SystemColors.Control
-    Me.ToolStripLabel1.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+    Me.ToolStripLabel1.ForeColor = System.Drawing.SystemColors.ControlText
     Me.ToolStripLabel1.Name = "ToolStripLabel1"
     resources.ApplyResources(Me.ToolStripLabel1, "ToolStripLabel1")
     '
@@ -546,7 +546,7 @@ Partial Class FrmMainBindlistNew
     'ToolStripLabel2
     '
     Me.ToolStripLabel2.BackColor = System.Drawing.SystemColors.Control
-    Me.ToolStripLabel2.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+    Me.ToolStripLabel2.ForeColor = System.Drawing.SystemColors.ControlText
     Me.ToolStripLabel2.Name = "ToolStripLabel2"
     resources.ApplyResources(Me.ToolStripLabel2, "ToolStripLabel2")
     '

@@ -1070,7 +1070,7 @@ Partial Class FrmMainClaim
         'ToolStripLabel1
         '
         Me.ToolStripLabel1.BackColor = System.Drawing.SystemColors.Control
-        Me.ToolStripLabel1.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.ToolStripLabel1.ForeColor = System.Drawing.SystemColors.ControlText
         Me.ToolStripLabel1.Name = "ToolStripLabel1"
         resources.ApplyResources(Me.ToolStripLabel1, "ToolStripLabel1")
         '
@@ -1085,7 +1085,7 @@ Partial Class FrmMainClaim
         'ToolStripLabel2
         '
         Me.ToolStripLabel2.BackColor = System.Drawing.SystemColors.Control
-        Me.ToolStripLabel2.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.ToolStripLabel2.ForeColor = System.Drawing.SystemColors.ControlText
         Me.ToolStripLabel2.Name = "ToolStripLabel2"
         resources.ApplyResources(Me.ToolStripLabel2, "ToolStripLabel2")
         '

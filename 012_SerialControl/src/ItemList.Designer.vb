@@ -108,7 +108,7 @@ Partial Class ItemList
         Me.dgvItem.AllowUserToDeleteRows = False
         Me.dgvItem.AllowUserToResizeRows = False
         DataGridViewCellStyle17.BackColor = System.Drawing.Color.AliceBlue
-        DataGridViewCellStyle17.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        DataGridViewCellStyle17.ForeColor = System.Drawing.SystemColors.ControlText
         Me.dgvItem.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle17
         Me.dgvItem.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.dgvItem.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
@@ -142,7 +142,7 @@ Partial Class ItemList
         DataGridViewCellStyle19.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.dgvItem.RowHeadersDefaultCellStyle = DataGridViewCellStyle19
         Me.dgvItem.RowHeadersVisible = False
-        DataGridViewCellStyle20.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        DataGridViewCellStyle20.ForeColor = System.Drawing.SystemColors.ControlText
         Me.dgvItem.RowsDefaultCellStyle = DataGridViewCellStyle20
         Me.dgvItem.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         '
@@ -353,7 +353,7 @@ Partial Class ItemList
         '
         Me.tslTotalPage.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
         Me.tslTotalPage.BackColor = System.Drawing.SystemColors.Control
-        Me.tslTotalPage.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.tslTotalPage.ForeColor = System.Drawing.SystemColors.ControlText
         Me.tslTotalPage.Name = "tslTotalPage"
         Me.tslTotalPage.Padding = New System.Windows.Forms.Padding(4, 0, 4, 0)
         resources.ApplyResources(Me.tslTotalPage, "tslTotalPage")
@@ -382,7 +382,7 @@ Partial Class ItemList
         'ToolStripLabel4
         '
         Me.ToolStripLabel4.BackColor = System.Drawing.SystemColors.Control
-        Me.ToolStripLabel4.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.ToolStripLabel4.ForeColor = System.Drawing.SystemColors.ControlText
         Me.ToolStripLabel4.Name = "ToolStripLabel4"
         resources.ApplyResources(Me.ToolStripLabel4, "ToolStripLabel4")
         '
@@ -397,7 +397,7 @@ Partial Class ItemList
         'ToolStripLabel5
         '
         Me.ToolStripLabel5.BackColor = System.Drawing.SystemColors.Control
-        Me.ToolStripLabel5.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.ToolStripLabel5.ForeColor = System.Drawing.SystemColors.ControlText
         Me.ToolStripLabel5.Name = "ToolStripLabel5"
         resources.ApplyResources(Me.ToolStripLabel5, "ToolStripLabel5")
         '

@@ -327,7 +327,7 @@ Partial Class MCheckin
         resources.ApplyResources(Me.BtnHide, "BtnHide")
         Me.BtnHide.Cursor = System.Windows.Forms.Cursors.Default
         Me.BtnHide.FlatAppearance.BorderSize = 0
-        Me.BtnHide.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.BtnHide.ForeColor = System.Drawing.SystemColors.ControlText
         Me.BtnHide.ImageList = Me.ImageList1
         Me.BtnHide.Name = "BtnHide"
         Me.BtnHide.UseVisualStyleBackColor = False

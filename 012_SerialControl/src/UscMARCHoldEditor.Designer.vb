@@ -239,7 +239,7 @@ Partial Class UscMARCHoldEditor
         Me.btnLinkBib.BackColor = System.Drawing.Color.WhiteSmoke
         resources.ApplyResources(Me.btnLinkBib, "btnLinkBib")
         Me.btnLinkBib.FlatAppearance.BorderSize = 0
-        Me.btnLinkBib.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.btnLinkBib.ForeColor = System.Drawing.SystemColors.ControlText
         Me.btnLinkBib.Name = "btnLinkBib"
         Me.btnLinkBib.UseVisualStyleBackColor = False
         '
@@ -261,7 +261,7 @@ Partial Class UscMARCHoldEditor
         resources.ApplyResources(Me.bntView, "bntView")
         Me.bntView.BackColor = System.Drawing.Color.WhiteSmoke
         Me.bntView.FlatAppearance.BorderSize = 0
-        Me.bntView.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.bntView.ForeColor = System.Drawing.SystemColors.ControlText
         Me.bntView.Name = "bntView"
         Me.bntView.UseVisualStyleBackColor = False
         '
@@ -284,7 +284,7 @@ Partial Class UscMARCHoldEditor
         resources.ApplyResources(Me.btnLinkHolds, "btnLinkHolds")
         Me.btnLinkHolds.BackColor = System.Drawing.Color.WhiteSmoke
         Me.btnLinkHolds.FlatAppearance.BorderSize = 0
-        Me.btnLinkHolds.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.btnLinkHolds.ForeColor = System.Drawing.SystemColors.ControlText
         Me.btnLinkHolds.Name = "btnLinkHolds"
         Me.btnLinkHolds.UseVisualStyleBackColor = False
         '
@@ -324,7 +324,7 @@ Partial Class UscMARCHoldEditor
         resources.ApplyResources(Me.btnRepTag, "btnRepTag")
         Me.btnRepTag.BackColor = System.Drawing.Color.WhiteSmoke
         Me.btnRepTag.FlatAppearance.BorderSize = 0
-        Me.btnRepTag.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.btnRepTag.ForeColor = System.Drawing.SystemColors.ControlText
         Me.btnRepTag.Name = "btnRepTag"
         Me.btnRepTag.UseMnemonic = False
         Me.btnRepTag.UseVisualStyleBackColor = False
@@ -334,7 +334,7 @@ Partial Class UscMARCHoldEditor
         resources.ApplyResources(Me.btnPrint, "btnPrint")
         Me.btnPrint.BackColor = System.Drawing.Color.WhiteSmoke
         Me.btnPrint.FlatAppearance.BorderSize = 0
-        Me.btnPrint.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.btnPrint.ForeColor = System.Drawing.SystemColors.ControlText
         Me.btnPrint.Name = "btnPrint"
         Me.btnPrint.UseCompatibleTextRendering = True
         Me.btnPrint.UseVisualStyleBackColor = False
@@ -364,7 +364,7 @@ Partial Class UscMARCHoldEditor
         resources.ApplyResources(Me.btnRemTag, "btnRemTag")
         Me.btnRemTag.BackColor = System.Drawing.Color.WhiteSmoke
         Me.btnRemTag.FlatAppearance.BorderSize = 0
-        Me.btnRemTag.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.btnRemTag.ForeColor = System.Drawing.SystemColors.ControlText
         Me.btnRemTag.Name = "btnRemTag"
         Me.btnRemTag.UseMnemonic = False
         Me.btnRemTag.UseVisualStyleBackColor = False
@@ -374,7 +374,7 @@ Partial Class UscMARCHoldEditor
         resources.ApplyResources(Me.btnHistory, "btnHistory")
         Me.btnHistory.BackColor = System.Drawing.Color.WhiteSmoke
         Me.btnHistory.FlatAppearance.BorderSize = 0
-        Me.btnHistory.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.btnHistory.ForeColor = System.Drawing.SystemColors.ControlText
         Me.btnHistory.Name = "btnHistory"
         Me.btnHistory.UseCompatibleTextRendering = True
         Me.btnHistory.UseVisualStyleBackColor = False
@@ -409,7 +409,7 @@ Partial Class UscMARCHoldEditor
         resources.ApplyResources(Me.btnAddTag, "btnAddTag")
         Me.btnAddTag.BackColor = System.Drawing.Color.WhiteSmoke
         Me.btnAddTag.FlatAppearance.BorderSize = 0
-        Me.btnAddTag.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.btnAddTag.ForeColor = System.Drawing.SystemColors.ControlText
         Me.btnAddTag.Name = "btnAddTag"
         Me.btnAddTag.UseVisualStyleBackColor = False
         '
@@ -419,7 +419,7 @@ Partial Class UscMARCHoldEditor
         Me.btnTemplate.BackColor = System.Drawing.Color.WhiteSmoke
         Me.btnTemplate.ContextMenuStrip = Me.cmsTemplate
         Me.btnTemplate.FlatAppearance.BorderSize = 0
-        Me.btnTemplate.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.btnTemplate.ForeColor = System.Drawing.SystemColors.ControlText
         Me.btnTemplate.Name = "btnTemplate"
         Me.btnTemplate.SplitDropDownMenu = Me.cmsTemplate
         Me.btnTemplate.UseCompatibleTextRendering = True
@@ -458,7 +458,7 @@ Partial Class UscMARCHoldEditor
         resources.ApplyResources(Me.tbBtDelHold, "tbBtDelHold")
         Me.tbBtDelHold.BackColor = System.Drawing.Color.WhiteSmoke
         Me.tbBtDelHold.FlatAppearance.BorderSize = 0
-        Me.tbBtDelHold.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.tbBtDelHold.ForeColor = System.Drawing.SystemColors.ControlText
         Me.tbBtDelHold.Name = "tbBtDelHold"
         Me.tbBtDelHold.UseVisualStyleBackColor = False
         '
@@ -467,7 +467,7 @@ Partial Class UscMARCHoldEditor
         resources.ApplyResources(Me.tbBtNew, "tbBtNew")
         Me.tbBtNew.BackColor = System.Drawing.Color.WhiteSmoke
         Me.tbBtNew.FlatAppearance.BorderSize = 0
-        Me.tbBtNew.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.tbBtNew.ForeColor = System.Drawing.SystemColors.ControlText
         Me.tbBtNew.Name = "tbBtNew"
         Me.tbBtNew.UseVisualStyleBackColor = False
         '
@@ -476,7 +476,7 @@ Partial Class UscMARCHoldEditor
         resources.ApplyResources(Me.tbBtExp, "tbBtExp")
         Me.tbBtExp.BackColor = System.Drawing.Color.WhiteSmoke
         Me.tbBtExp.FlatAppearance.BorderSize = 0
-        Me.tbBtExp.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.tbBtExp.ForeColor = System.Drawing.SystemColors.ControlText
         Me.tbBtExp.Name = "tbBtExp"
         Me.tbBtExp.UseCompatibleTextRendering = True
         Me.tbBtExp.UseVisualStyleBackColor = False
@@ -504,7 +504,7 @@ Partial Class UscMARCHoldEditor
         resources.ApplyResources(Me.tbBtSave, "tbBtSave")
         Me.tbBtSave.BackColor = System.Drawing.Color.WhiteSmoke
         Me.tbBtSave.FlatAppearance.BorderSize = 0
-        Me.tbBtSave.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.tbBtSave.ForeColor = System.Drawing.SystemColors.ControlText
         Me.tbBtSave.Name = "tbBtSave"
         Me.tbBtSave.UseVisualStyleBackColor = False
         '
@@ -532,7 +532,7 @@ Partial Class UscMARCHoldEditor
         DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopLeft
         DataGridViewCellStyle2.BackColor = System.Drawing.SystemColors.Window
         DataGridViewCellStyle2.Font = New System.Drawing.Font("Tahoma", 9.0!)
-        DataGridViewCellStyle2.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        DataGridViewCellStyle2.ForeColor = System.Drawing.SystemColors.ControlText
         DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
         DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
@@ -893,7 +893,7 @@ Partial Class UscMARCHoldEditor
         Me.Controls.Add(Me.TableLayoutPanel1)
         Me.Controls.Add(Me.Panel4)
         Me.Controls.Add(Me.TableLayoutPanel2)
-        Me.ForeColor = System.Drawing.SystemColors.ActiveCaptionText
+        Me.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Name = "UscMARCHoldEditor"
         Me.Panel4.ResumeLayout(False)
         Me.Panel4.PerformLayout()
