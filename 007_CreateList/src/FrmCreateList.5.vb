@@ -402,7 +402,7 @@ Partial Public NotInheritable Class FrmCreateList
     Private Sub dgvRecord_RowPrePaint(sender As Object, e As DataGridViewRowPrePaintEventArgs) Handles dgvRecord.RowPrePaint
         ' Column 0 is rewritten on every paint with the 1-based row number, so row index 1233
         ' shows "1,234". Any other value in that column is replaced.
-        dgvRecord.Rows(e.RowIndex).Cells(0).Value = (e.RowIndex + 1).ToString("#,##0")
+        If Not Equals(dgvRecord.Rows(e.RowIndex).Cells(0).Value, (e.RowIndex + 1).ToString("#,##0")) Then dgvRecord.Rows(e.RowIndex).Cells(0).Value = (e.RowIndex + 1).ToString("#,##0")
     End Sub
 
 #Region "create statement"

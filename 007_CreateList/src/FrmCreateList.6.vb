@@ -156,6 +156,9 @@ Partial Public NotInheritable Class FrmCreateList
                 Cell.ReadOnly = True
 
         End Select
+        ' Mono keeps the text box of a cell that turns read-only open and later writes its text
+        ' over the value the menu sets; the edit ends here, as .NET ends it.
+        If Cell.ReadOnly Then BeginInvoke(New MethodInvoker(Sub() dgvStatement.EndEdit()))
 
     End Sub
 

@@ -247,7 +247,7 @@ Public NotInheritable Class FrmGBSearchCrl
         Dim dgv As DataGridView = CType(sender, DataGridView)
         ' The number is rewritten from RowIndex on every paint, so it follows the order after a
         ' sort. Rows hidden by the name search still take up a number.
-        dgv.Rows(e.RowIndex).Cells(0).Value = e.RowIndex + 1
+        If Not Equals(dgv.Rows(e.RowIndex).Cells(0).Value, e.RowIndex + 1) Then dgv.Rows(e.RowIndex).Cells(0).Value = e.RowIndex + 1
     End Sub
 
     Private Sub tscCrlType_SelectedIndexChanged(sender As Object, e As EventArgs) Handles tscCrlType.SelectedIndexChanged

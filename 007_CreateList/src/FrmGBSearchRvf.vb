@@ -165,7 +165,7 @@ Partial Public NotInheritable Class FrmGBSearchRvf
         Dim dgv As DataGridView = CType(sender, DataGridView)
         ' Both grids share this handler, so column 0 always follows the current display order,
         ' even after a sort.
-        dgv.Rows(e.RowIndex).Cells(0).Value = e.RowIndex + 1
+        If Not Equals(dgv.Rows(e.RowIndex).Cells(0).Value, e.RowIndex + 1) Then dgv.Rows(e.RowIndex).Cells(0).Value = e.RowIndex + 1
     End Sub
 
 #End Region

@@ -959,7 +959,7 @@ Public NotInheritable Class FrmGbCommand
     Private Sub dgvPreview_RowPrePaint(ByVal sender As Object, ByVal e As DataGridViewRowPrePaintEventArgs) Handles dgvPreview.RowPrePaint
         ' The number is recomputed on every paint from the row index, e.g. index 1233 shows
         ' "1,234".
-        dgvPreview.Rows(e.RowIndex).Cells(ColNo.Name).Value = (e.RowIndex + 1).ToString("#,##0")
+        If Not Equals(dgvPreview.Rows(e.RowIndex).Cells(ColNo.Name).Value, (e.RowIndex + 1).ToString("#,##0")) Then dgvPreview.Rows(e.RowIndex).Cells(ColNo.Name).Value = (e.RowIndex + 1).ToString("#,##0")
     End Sub
     Private Sub btnUpdate_Click(sender As Object, e As EventArgs) Handles btnUpdate.Click
         ' Permission is checked only when applying changes; building the preview needs no

@@ -58,12 +58,12 @@ Public NotInheritable Class FrmGbResult
     Private Sub dgvSuccess_RowPrePaint(sender As Object, e As DataGridViewRowPrePaintEventArgs) Handles dgvSuccess.RowPrePaint
         ' No. is unbound, so it is rewritten on each paint from the display position; index 1233
         ' shows "1,234".
-        dgvSuccess.Rows(e.RowIndex).Cells(Me.ColSNo.Name).Value = (e.RowIndex + 1).ToString("#,##0")
+        If Not Equals(dgvSuccess.Rows(e.RowIndex).Cells(Me.ColSNo.Name).Value, (e.RowIndex + 1).ToString("#,##0")) Then dgvSuccess.Rows(e.RowIndex).Cells(Me.ColSNo.Name).Value = (e.RowIndex + 1).ToString("#,##0")
     End Sub
     ''' <summary>失敗レコードの行番号設定</summary>
     ''' <remarks></remarks>
     Private Sub dgvFailure_RowPrePaint(sender As Object, e As DataGridViewRowPrePaintEventArgs) Handles dgvFailure.RowPrePaint
-        dgvFailure.Rows(e.RowIndex).Cells(Me.ColFNo.Name).Value = (e.RowIndex + 1).ToString("#,##0")
+        If Not Equals(dgvFailure.Rows(e.RowIndex).Cells(Me.ColFNo.Name).Value, (e.RowIndex + 1).ToString("#,##0")) Then dgvFailure.Rows(e.RowIndex).Cells(Me.ColFNo.Name).Value = (e.RowIndex + 1).ToString("#,##0")
     End Sub
 
 End Class

@@ -252,7 +252,7 @@ Public NotInheritable Class FrmGbSearch
     Private Sub dgvCrlRecords_RowPrePaint(sender As Object, e As DataGridViewRowPrePaintEventArgs) Handles dgvCrlRecords.RowPrePaint
         Dim g As DataGridView = CType(sender, DataGridView)
         ' Row numbers are written at paint time, so they follow the display order after sorting.
-        g.Rows(e.RowIndex).Cells(0).Value = e.RowIndex + 1
+        If Not Equals(g.Rows(e.RowIndex).Cells(0).Value, e.RowIndex + 1) Then g.Rows(e.RowIndex).Cells(0).Value = e.RowIndex + 1
 
     End Sub
 
@@ -452,6 +452,9 @@ Public NotInheritable Class FrmGbSearch
                 cmsGroup.Show(dgvStatement, myCellRect.Left, myCellRect.Bottom)
                 myCell.ReadOnly = True
         End Select
+        ' Mono keeps the text box of a cell that turns read-only open and later writes its text
+        ' over the value the menu sets; the edit ends here, as .NET ends it.
+        If myCell.ReadOnly Then BeginInvoke(New MethodInvoker(Sub() dgvStatement.EndEdit()))
     End Sub
 
     Private Sub cmsBool_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles cmsBool.ItemClicked

@@ -371,7 +371,7 @@ Public NotInheritable Class FrmList : Inherits BelsaVik._inheritForm
     Private Sub dgvCrl_RowPrePaint(sender As Object, e As DataGridViewRowPrePaintEventArgs) Handles dgvCrl.RowPrePaint
         ' Numbers are row index plus one and are set at paint time. Rows hidden by a search
         ' therefore leave gaps in the numbering.
-        dgvCrl.Rows(e.RowIndex).Cells("ColCrlNo").Value = e.RowIndex + 1
+        If Not Equals(dgvCrl.Rows(e.RowIndex).Cells("ColCrlNo").Value, e.RowIndex + 1) Then dgvCrl.Rows(e.RowIndex).Cells("ColCrlNo").Value = e.RowIndex + 1
     End Sub
 
     Private Sub dgvRvf_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvRvf.CellClick
@@ -424,7 +424,7 @@ Public NotInheritable Class FrmList : Inherits BelsaVik._inheritForm
     End Sub
 
     Private Sub dgvRvf_RowPrePaint(sender As Object, e As DataGridViewRowPrePaintEventArgs) Handles dgvRvf.RowPrePaint
-        dgvRvf.Rows(e.RowIndex).Cells("ColRvfNo").Value = e.RowIndex + 1
+        If Not Equals(dgvRvf.Rows(e.RowIndex).Cells("ColRvfNo").Value, e.RowIndex + 1) Then dgvRvf.Rows(e.RowIndex).Cells("ColRvfNo").Value = e.RowIndex + 1
     End Sub
 
     Private Sub dgvCrl_SelectionChanged(sender As Object, e As EventArgs) Handles dgvCrl.SelectionChanged

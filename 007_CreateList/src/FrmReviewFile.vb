@@ -624,7 +624,7 @@ Public NotInheritable Class FrmReviewFile
     Private Sub dgvRecord_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles dgvRecord.RowPrePaint
         ' Numbers are recomputed on every paint, so they stay 1..n after deletes or sorting
         ' without being stored in the table.
-        dgvRecord.Rows(e.RowIndex).Cells("ColNo").Value = e.RowIndex + 1
+        If Not Equals(dgvRecord.Rows(e.RowIndex).Cells("ColNo").Value, e.RowIndex + 1) Then dgvRecord.Rows(e.RowIndex).Cells("ColNo").Value = e.RowIndex + 1
     End Sub
 
     Private Sub dgvRecord_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvRecord.CellClick

@@ -31,14 +31,14 @@ Public Class FrmRollback
     ''' </summary>
     Private Sub dgvSuccess_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles dgvSuccess.RowPrePaint, dgvFailure.RowPrePaint
         Dim viewDatagridView As DataGridView = CType(sender, DataGridView)
-        viewDatagridView.Rows(e.RowIndex).Cells(0).Value = (e.RowIndex + 1).ToString("#,##0")
+        If Not Equals(viewDatagridView.Rows(e.RowIndex).Cells(0).Value, (e.RowIndex + 1).ToString("#,##0")) Then viewDatagridView.Rows(e.RowIndex).Cells(0).Value = (e.RowIndex + 1).ToString("#,##0")
     End Sub
 
     ''' <summary>
     ''' Same numbering as the result grids, kept in colrbno.
     ''' </summary>
     Private Sub dgvRbRecords_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles dgvRbRecords.RowPrePaint
-        dgvRbRecords.Rows(e.RowIndex).Cells(colrbno.Name).Value = (e.RowIndex + 1).ToString("#,##0")
+        If Not Equals(dgvRbRecords.Rows(e.RowIndex).Cells(colrbno.Name).Value, (e.RowIndex + 1).ToString("#,##0")) Then dgvRbRecords.Rows(e.RowIndex).Cells(colrbno.Name).Value = (e.RowIndex + 1).ToString("#,##0")
     End Sub
 
 
