@@ -1032,11 +1032,17 @@ L1:
                 strSQL = "select l.locationid"
                 strSQL &= " from lib_location l,lib_ptuser u,lib_ptofficer o"
                 strSQL &= " where u.memberid=o.memberid"
+                ' The location is the officer's own (his patron record's); without this join any
+                ' location came back once there were two.
+                strSQL &= " and l.locationid=u.locationid"
                 strSQL &= " and o.officerid= :officerid"
             Else
                 strSQL = "select l.locationid"
                 strSQL &= " from lib_location l,lib_ptuser u,lib_ptofficer o"
                 strSQL &= " where u.memberid=o.memberid"
+                ' The location is the officer's own (his patron record's); without this join any
+                ' location came back once there were two.
+                strSQL &= " and l.locationid=u.locationid"
                 strSQL &= " and o.officerid= :officerid"
             End If
 

@@ -29,7 +29,7 @@ Module AcqList
         cmb.DataSource = dt
         cmb.DisplayMember = displayMember
         cmb.ValueMember = valueMember
-        cmb.SelectedValue = "9999"
+        SelectValue(cmb, "9999")
     End Sub
 
     Public Function Value(ByVal cmb As ComboBox) As String

@@ -166,10 +166,10 @@ Public Class DlgAddBookFair
                                 ucFair.txtEdition.Text = dt.Rows(0).Item("edition").ToString
                                 ucFair.txtYear.Text = dt.Rows(0).Item("year").ToString
                                 ucFair.txtUnit.Text = dt.Rows(0).Item("unit").ToString
-                                ucFair.cmbPublisher.SelectedValue = dt.Rows(0).Item("publisherid").ToString
+                                SelectValue(ucFair.cmbPublisher, dt.Rows(0).Item("publisherid").ToString)
 
-                                ucFair.cmbLanguage.SelectedValue = dt.Rows(0).Item("LANGCODE").ToString
-                                ucFair.cmbPriority.SelectedValue = dt.Rows(0).Item("PRIOID").ToString
+                                SelectValue(ucFair.cmbLanguage, dt.Rows(0).Item("LANGCODE").ToString)
+                                SelectValue(ucFair.cmbPriority, dt.Rows(0).Item("PRIOID").ToString)
 
                                 ucFair.txtBookTitle.Enabled = False
                                 ucFair.txtAuthor.Enabled = False
@@ -288,15 +288,15 @@ Public Class DlgAddBookFair
                                 ucFair.txtEdition.Text = dt.Rows(0).Item("edition").ToString
                                 ucFair.txtYear.Text = dt.Rows(0).Item("year").ToString
                                 ucFair.txtUnit.Text = dt.Rows(0).Item("unit").ToString
-                                ucFair.cmbPublisher.SelectedValue = dt.Rows(0).Item("publisherid").ToString
+                                SelectValue(ucFair.cmbPublisher, dt.Rows(0).Item("publisherid").ToString)
 
-                                ucFair.cmbLanguage.SelectedValue = dt.Rows(0).Item("LANGCODE").ToString
-                                ucFair.cmbPriority.SelectedValue = dt.Rows(0).Item("PRIOID").ToString
+                                SelectValue(ucFair.cmbLanguage, dt.Rows(0).Item("LANGCODE").ToString)
+                                SelectValue(ucFair.cmbPriority, dt.Rows(0).Item("PRIOID").ToString)
 
                                 ucFair.txtPrice.Text = CDbl(dt.Rows(0).Item("price").ToString).ToString("#,##0.00")
                                 ucFair.txtNetprice.Text = CDbl(dt.Rows(0).Item("netprice").ToString).ToString("#,##0.00")
                                 ucFair.txtQuantity.Text = dt.Rows(0).Item("quantity").ToString
-                                ucFair.cmbBookShop.SelectedValue = dt.Rows(0).Item("bookshop").ToString
+                                SelectValue(ucFair.cmbBookShop, dt.Rows(0).Item("bookshop").ToString)
 
                             End If
 
@@ -311,7 +311,7 @@ Public Class DlgAddBookFair
                 txtEmail.Text = objClass.GetUserEmailbyMemberid(dt.Rows(0).Item("patronid").ToString)
 
                 ''location info
-                Me.cmbLocation.SelectedValue = dt.Rows(0).Item("locationid").ToString
+                SelectValue(Me.cmbLocation, dt.Rows(0).Item("locationid").ToString)
 
                 ''assign budget Info
                 txtBName.Text = objBudget.GetBudgetNameByBudgetID(dt.Rows(0).Item("upid").ToString)
@@ -354,7 +354,7 @@ Public Class DlgAddBookFair
                 Me.cmbLocation.DisplayMember = dt.Columns("LOCATIONNAME").ToString
                 Me.cmbLocation.ValueMember = dt.Columns("LOCATIONID").ToString
 
-                Me.cmbLocation.SelectedValue = BelsaVik.Library.LibConfig.LocationID
+                SelectValue(Me.cmbLocation, BelsaVik.Library.LibConfig.LocationID)
             End If
 
         Catch ex As Exception

@@ -115,7 +115,7 @@ Public Class DlgAddCompliment
                 cmbLocation.DisplayMember = dtLibrary.Columns("LOCATIONNAME").ToString
                 cmbLocation.ValueMember = dtLibrary.Columns("LOCATIONID").ToString
 
-                cmbLocation.SelectedValue = objClass.GetOfficerLocation(Member.Users.UserID)
+                SelectValue(cmbLocation, objClass.GetOfficerLocation(Member.Users.UserID))
             End If
 
 

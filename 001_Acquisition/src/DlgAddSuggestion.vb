@@ -94,7 +94,7 @@ Public Class DlgAddSuggestion
             cmbLocation.DisplayMember = rs.Columns("LOCATIONNAME").ToString
             cmbLocation.ValueMember = rs.Columns("LOCATIONID").ToString
             ' This preselects the workstation's configured location when that ID is in the list.
-            cmbLocation.SelectedValue = Library.LibConfig.LocationID
+            SelectValue(cmbLocation, Library.LibConfig.LocationID)
         Catch ex As Exception
             ' The code reads 06.<formID>.1.1. Load_MaterialType uses 2 in the third position, so
             ' the code shows which loader failed.

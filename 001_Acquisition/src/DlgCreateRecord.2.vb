@@ -105,18 +105,18 @@ Partial Public Class DlgCreateRecord
                 Me.cbbExpire.Value = Date.ParseExact(BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True).ToString(), "yyyyMMdd", Nothing)
             Case 0
                 Me.Text = "แก้ไขรายการทรัพยากร"
-                cbbType.SelectedValue = cbbSelectType
+                SelectValue(cbbType, cbbSelectType)
                 ' An empty stored language selects -1 so no language is shown rather than the
                 ' first entry.
                 If cbbSelectLanguage = "" Then
-                    cbbLanguage.SelectedValue = -1
+                    SelectValue(cbbLanguage, -1)
                 Else
-                    cbbLanguage.SelectedValue = cbbSelectLanguage
+                    SelectValue(cbbLanguage, cbbSelectLanguage)
                 End If
 
-                cbbLocation.SelectedValue = cbbSelectLocation
-                cbbPrio.SelectedValue = cbbSelectPRIO
-                cbbProcess.SelectedValue = ProcessID
+                SelectValue(cbbLocation, cbbSelectLocation)
+                SelectValue(cbbPrio, cbbSelectPRIO)
+                SelectValue(cbbProcess, ProcessID)
             Case 2
                 Me.Text = "แสดงรายการทรัพยากร"
                 ' View mode hides Save, so none of the save checks can run.

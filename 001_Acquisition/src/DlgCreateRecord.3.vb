@@ -93,9 +93,9 @@ Partial Public Class DlgCreateRecord
             ' from the type's preset, and "-1" is used when nothing is found.
             If FlagForm = 0 Then
                 If cbbSelectLanguage <> "" Then
-                    cbbLanguage.SelectedValue = cbbSelectLanguage
+                    SelectValue(cbbLanguage, cbbSelectLanguage)
                 Else
-                    cbbLanguage.SelectedValue = "-1"
+                    SelectValue(cbbLanguage, "-1")
                 End If
             Else
                 ' Mid is 1-based: this takes three characters starting at position 36 of Pre008.
@@ -103,9 +103,9 @@ Partial Public Class DlgCreateRecord
                 ' back to "-1".
                 _LangCode = Mid(Pre008, 36, 3)
                 If _LangCode <> "" Then
-                    cbbLanguage.SelectedValue = _LangCode
+                    SelectValue(cbbLanguage, _LangCode)
                 Else
-                    cbbLanguage.SelectedValue = "-1"
+                    SelectValue(cbbLanguage, "-1")
                 End If
             End If
 

@@ -276,7 +276,7 @@ Partial Public Class DlgCreateRecord
             End If
             ' CInt throws on an empty type ID. The outer Catch then silently skips every field
             ' below, so the dialog shows a partly loaded request.
-            Me.cbbType.SelectedValue = CInt(row("ACQRECTYPEID").ToString)
+            SelectValue(Me.cbbType, CInt(row("ACQRECTYPEID").ToString))
             Me.tbxname.Text = row("TITLE").ToString
             Me.tbxauthor.Text = row("AUTHOR").ToString
             Me.tbxisn.Text = row("ISBNISSN").ToString
@@ -284,9 +284,9 @@ Partial Public Class DlgCreateRecord
             Try
                 ' A code that cannot be selected falls back to "-1". That is a string, unlike the
                 ' integer -1 used for the other lists.
-                Me.cbbLanguage.SelectedValue = row("LANGCODE").ToString
+                SelectValue(Me.cbbLanguage, row("LANGCODE").ToString)
             Catch ex As Exception
-                Me.cbbLanguage.SelectedValue = "-1"
+                SelectValue(Me.cbbLanguage, "-1")
             End Try
 
             Me.Publisherid = row("PUBLISHERID").ToString
@@ -322,14 +322,14 @@ Partial Public Class DlgCreateRecord
             Try
                 ' A missing or non-numeric ID falls back to -1 here, and the same happens for
                 ' priority and process, so the load continues.
-                Me.cbbLocation.SelectedValue = CInt(row("locationid").ToString)
+                SelectValue(Me.cbbLocation, CInt(row("locationid").ToString))
             Catch ex As Exception
-                Me.cbbLocation.SelectedValue = -1
+                SelectValue(Me.cbbLocation, -1)
             End Try
             Try
-                Me.cbbPrio.SelectedValue = CInt(row("prioid").ToString)
+                SelectValue(Me.cbbPrio, CInt(row("prioid").ToString))
             Catch ex As Exception
-                Me.cbbPrio.SelectedValue = -1
+                SelectValue(Me.cbbPrio, -1)
             End Try
             Me.Vendorid = row("prioid").ToString
             Me.tbxreason.Text = row("reason").ToString
@@ -344,10 +344,10 @@ Partial Public Class DlgCreateRecord
             Me.UnitID = row("unitid").ToString
             Me.tbxbudgetunit.Text = row("unitname").ToString
             Try
-                Me.cbbProcess.SelectedValue = CInt(row("processid").ToString)
+                SelectValue(Me.cbbProcess, CInt(row("processid").ToString))
 
             Catch ex As Exception
-                Me.cbbProcess.SelectedValue = -1
+                SelectValue(Me.cbbProcess, -1)
 
             End Try
             Me.ProcessNAME = row("processname").ToString

@@ -348,7 +348,7 @@ Partial Public Class DlgFilterSearch
             'Complete
             If InStr(item, "Complete") > 0 Then
                 Dim ValueInComplete() As String = item.Split(ChrW(18))
-                cbbComplete.SelectedValue = ValueInComplete(1)
+                SelectValue(cbbComplete, ValueInComplete(1))
                 cbbComplete.BackColor = c
             End If
             'BudgetID
@@ -372,25 +372,25 @@ Partial Public Class DlgFilterSearch
             'SetType
             If InStr(item, "SetType") > 0 Then
                 Dim ValueInSetType() As String = item.Split(ChrW(18))
-                cbbSetType.SelectedValue = ValueInSetType(1)
+                SelectValue(cbbSetType, ValueInSetType(1))
                 cbbSetType.BackColor = c
             End If
             'Location
             If InStr(item, "Location") > 0 Then
                 Dim ValueInLocation() As String = item.Split(ChrW(18))
-                cbbLocation.SelectedValue = ValueInLocation(1)
+                SelectValue(cbbLocation, ValueInLocation(1))
                 cbbLocation.BackColor = c
             End If
             'Langcode
             If InStr(item, "Langcode") > 0 Then
                 Dim ValueInLangcode() As String = item.Split(ChrW(18))
-                cbbLangcode.SelectedValue = ValueInLangcode(1)
+                SelectValue(cbbLangcode, ValueInLangcode(1))
                 cbbLangcode.BackColor = c
             End If
             'CreateOfficer
             If InStr(item, "CreateOfficer") > 0 Then
                 Dim ValueInCreateOfficer() As String = item.Split(ChrW(18))
-                cbbCreateOfficer.SelectedValue = ValueInCreateOfficer(1)
+                SelectValue(cbbCreateOfficer, ValueInCreateOfficer(1))
                 cbbCreateOfficer.BackColor = c
             End If
             'Vendor
@@ -416,7 +416,7 @@ Partial Public Class DlgFilterSearch
             'Process
             If InStr(item, "Process") > 0 Then
                 Dim ValueInProcess() As String = item.Split(ChrW(18))
-                cbbProcess.SelectedValue = ValueInProcess(1)
+                SelectValue(cbbProcess, ValueInProcess(1))
                 cbbProcess.BackColor = c
             End If
             'ONUM
@@ -540,12 +540,12 @@ Partial Public Class DlgFilterSearch
         tbISN.Clear()
         cbCreateDate.Checked = False
         ' Reset relies on every combo's data source having a row whose value is "-1".
-        cbbComplete.SelectedValue = "-1"
-        cbbSetType.SelectedValue = "-1"
-        cbbLocation.SelectedValue = "-1"
-        cbbLangcode.SelectedValue = "-1"
-        cbbCreateOfficer.SelectedValue = "-1"
-        cbbProcess.SelectedValue = "-1"
+        SelectValue(cbbComplete, "-1")
+        SelectValue(cbbSetType, "-1")
+        SelectValue(cbbLocation, "-1")
+        SelectValue(cbbLangcode, "-1")
+        SelectValue(cbbCreateOfficer, "-1")
+        SelectValue(cbbProcess, "-1")
         ' Names are cleared along with IDs so that a later restore cannot show a stale name.
         BudgetID = Nothing
         BudgetName = Nothing

@@ -341,7 +341,7 @@ Public Class DlgImportItem
                 cmbLanguage.ValueMember = tableResult.Columns("LANGCODE").ToString
                 ' Selects "tha" when that code is in the list. With no rows, the combo is left
                 ' unbound.
-                cmbLanguage.SelectedValue = "tha"
+                SelectValue(cmbLanguage, "tha")
                 cmbLanguage.Enabled = True
 
             End If

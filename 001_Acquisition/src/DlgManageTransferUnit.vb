@@ -148,12 +148,12 @@ Public Class DlgManageTransferUnit
                 If lockr = "1" Then
                     MessageBox.Show("unit locked, you cannot make a transaction")
                     If UnitReceive Is Nothing Then
-                        cbbReceive.SelectedValue = "-1"
+                        SelectValue(cbbReceive, "-1")
                     Else
                         acqrecord.LockUnit(UnitReceive, "0")
                         ' Setting SelectedValue raises this handler again, which relocks the
                         ' restored unit after it was set to "0" above.
-                        cbbReceive.SelectedValue = UnitReceive
+                        SelectValue(cbbReceive, UnitReceive)
                     End If
                     Exit Sub
                 Else

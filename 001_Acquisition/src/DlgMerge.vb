@@ -143,7 +143,7 @@ line_exit:
             cmbYear.SelectedItem = dgvSuggestion.CurrentRow.Cells("ColYEAR").Value.ToString()
             cmbPrice.SelectedItem = dgvSuggestion.CurrentRow.Cells("ColPRICE").Value.ToString
             ' The publisher is selected by id through ValueMember, not by name.
-            cmbPublisher.SelectedValue = dgvSuggestion.CurrentRow.Cells("ColSGPUBLISHER").Value.ToString()
+            SelectValue(cmbPublisher, dgvSuggestion.CurrentRow.Cells("ColSGPUBLISHER").Value.ToString())
 
             ' These hidden labels carry the ids of the last selected row. The new suggestions take
             ' them on save.

@@ -89,20 +89,20 @@ Public Class DlgRegister
             End If
             For Each dr As DataRow In dt.Rows
                 ' The stored location replaces the location passed to the constructor.
-                cmbLocation.SelectedValue = dr("locationid").ToString
-                cmbVendor.SelectedValue = dr("vdid").ToString
+                SelectValue(cmbLocation, dr("locationid").ToString)
+                SelectValue(cmbVendor, dr("vdid").ToString)
                 txtPayDetail.Text = dr("paydetail").ToString
                 If IsDBNull(dr("paytypeid").ToString) Or dr("paytypeid").ToString = "" Then
                     ' An empty stored value falls back to the first list item. For acquisition
                     ' method that differs from the "p" default set in LoadAcqType.
                     cmbPayType.SelectedIndex = 0
                 Else
-                    cmbPayType.SelectedValue = dr("paytypeid").ToString
+                    SelectValue(cmbPayType, dr("paytypeid").ToString)
                 End If
                 If IsDBNull(dr("ACQMETHOD").ToString) Or dr("ACQMETHOD").ToString = "" Then
                     cmbAcqType.SelectedIndex = 0
                 Else
-                    cmbAcqType.SelectedValue = dr("ACQMETHOD").ToString
+                    SelectValue(cmbAcqType, dr("ACQMETHOD").ToString)
                 End If
             Next
         Catch ex As Exception
@@ -134,7 +134,7 @@ Public Class DlgRegister
             cmbLocation.ValueMember = dt.Columns("LOCATIONID").ToString
             ' Preselects the location passed by the caller. In extend mode LoadRegDetail replaces
             ' this selection.
-            cmbLocation.SelectedValue = _locationid
+            SelectValue(cmbLocation, _locationid)
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}",
                  "06", formId, 2, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -151,7 +151,7 @@ Public Class DlgRegister
             cmbPayType.DisplayMember = dt.Columns("paytypename").ToString
             cmbPayType.ValueMember = dt.Columns("paytypeid").ToString
             ' The default pay type is the item whose paytypeid is "0".
-            cmbPayType.SelectedValue = "0"
+            SelectValue(cmbPayType, "0")
 
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}",
@@ -377,7 +377,7 @@ Public Class DlgRegister
             cmbAcqType.DisplayMember = dt.Columns("acqmethod").ToString
             cmbAcqType.ValueMember = dt.Columns("acqid").ToString
             ' New registrations default to "p".
-            cmbAcqType.SelectedValue = "p"
+            SelectValue(cmbAcqType, "p")
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}",
                 "06", formId, 7, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)

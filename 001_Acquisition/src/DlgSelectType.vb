@@ -77,7 +77,7 @@ Public Class DlgSelectType
                 cbbSelected.DataSource = dbType
                 ' Only this mode and language restore an earlier choice.
                 If Not _SelectTypeID Is Nothing Then
-                    cbbSelected.SelectedValue = _SelectTypeID
+                    SelectValue(cbbSelected, _SelectTypeID)
                 End If
 
             Case "SetSheet"
@@ -98,7 +98,7 @@ Public Class DlgSelectType
                 cbbSelected.ValueMember = "LANGCODE"
                 cbbSelected.DataSource = dbType
                 If Not SelectLangCode Is Nothing Then
-                    cbbSelected.SelectedValue = SelectLangCode
+                    SelectValue(cbbSelected, SelectLangCode)
                 End If
 
             Case "SetLocation"

@@ -74,7 +74,7 @@ Public Class DlgSubscription
                 .DisplayMember = dt.Columns("LOCATIONNAME").ToString
                 .ValueMember = dt.Columns("LOCATIONID").ToString
                 ' Preselects the branch the caller passed. The user may change it before saving.
-                .SelectedValue = _locationid
+                SelectValue(cmbMLocation, _locationid)
             End With
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 1, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

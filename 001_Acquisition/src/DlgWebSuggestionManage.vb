@@ -75,9 +75,9 @@ Public Class DlgWebSuggestionManage
             tbxauthor.Text = dr("SGAUTHOR").ToString
             tbxisn.Text = dr("SGISBN").ToString
             If dr("LANGCODE").ToString() <> "" Then
-                cbbLanguage.SelectedValue = dr("LANGCODE").ToString
+                SelectValue(cbbLanguage, dr("LANGCODE").ToString)
             Else
-                cbbLanguage.SelectedValue = "-1"
+                SelectValue(cbbLanguage, "-1")
             End If
             tbxpublisher.Text = dr("VDNAMETH").ToString
             tbxyear.Text = dr("SGYEAR").ToString
@@ -94,15 +94,15 @@ Public Class DlgWebSuggestionManage
             Try
                 ' A blank or non-numeric location id makes CInt throw, and the catch sets -1
                 ' instead.
-                cbbLocation.SelectedValue = CInt(dr("LOCATIONID").ToString())
+                SelectValue(cbbLocation, CInt(dr("LOCATIONID").ToString()))
             Catch ex As Exception
-                cbbLocation.SelectedValue = -1
+                SelectValue(cbbLocation, -1)
             End Try
 
             Try
-                cbbPrio.SelectedValue = CInt(dr("prioid").ToString())
+                SelectValue(cbbPrio, CInt(dr("prioid").ToString()))
             Catch ex As Exception
-                cbbPrio.SelectedValue = -1
+                SelectValue(cbbPrio, -1)
             End Try
             tbxreason.Text = dr("SGREASON").ToString
             If dr("SGPRICE").ToString() <> "" Then

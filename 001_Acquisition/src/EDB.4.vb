@@ -206,9 +206,9 @@ Partial Public Class EDB
                                 ' The date comes from the server rather than the local clock.
                                 ' English uses the short format and other cultures use the long
                                 ' form.
-                                .Rows(j)("serverdate") = to_ShortDate(GetServerDateTime("yyyyMMdd"))
+                                .Rows(j)("serverdate") = BelsaVik.Dates.DateTime.to_ShortDate(BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd"))
                             Else
-                                .Rows(j)("serverdate") = objClass.ConvertLongDate(GetServerDateTime("yyyyMMdd", True))
+                                .Rows(j)("serverdate") = objClass.ConvertLongDate(BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True))
                             End If
                             ' The position is looked up per row from that row's approver id.
                             .Rows(j)("approverposition") = objClass.GetUserPosition(.Rows(j)("EDBTRAPPROVER").ToString())
@@ -297,9 +297,9 @@ Partial Public Class EDB
                         For j As Integer = 0 To dt.Rows.Count - 1
                             .Rows(j)("officer") = objClass.GetUserNameByOfficerid(Member.Users.UserID)
                             If LocalSettings.Default.SysCulture.ToString() = "en" Then
-                                .Rows(j)("serverdate") = to_ShortDate(GetServerDateTime("yyyyMMdd"))
+                                .Rows(j)("serverdate") = BelsaVik.Dates.DateTime.to_ShortDate(BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd"))
                             Else
-                                .Rows(j)("serverdate") = objClass.ConvertLongDate(GetServerDateTime("yyyyMMdd", True))
+                                .Rows(j)("serverdate") = objClass.ConvertLongDate(BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True))
                             End If
                             .Rows(j)("approverposition") = objClass.GetUserPosition(.Rows(j)("EDBORAPPROVER").ToString())
                             .Rows(j)("province") = objClass.GetProvinceName(.Rows(j)("vdprovince").ToString())

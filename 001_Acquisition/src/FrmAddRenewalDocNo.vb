@@ -48,7 +48,7 @@ Public Class FrmAddRenewalDocNo
             cmbVendor.DataSource = rs
             cmbVendor.DisplayMember = rs.Columns("VDNAME").ToString
             cmbVendor.ValueMember = rs.Columns("VDID").ToString
-            cmbVendor.SelectedValue = EDBDT.Rows(0).Item("EDBVDID").ToString
+            SelectValue(cmbVendor, EDBDT.Rows(0).Item("EDBVDID").ToString)
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 1, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try

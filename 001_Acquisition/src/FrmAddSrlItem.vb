@@ -53,7 +53,7 @@ Public Class FrmAddSrlItem
                 Me.cmbFreq.DataSource = dt
                 Me.cmbFreq.DisplayMember = dt.Columns("freqdesc").ToString
                 Me.cmbFreq.ValueMember = dt.Columns("freqid").ToString
-                Me.cmbFreq.SelectedValue = "x"
+                SelectValue(Me.cmbFreq, "x")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", Me.formId, 1, 1) + vbCrLf + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -70,7 +70,7 @@ Public Class FrmAddSrlItem
                 Me.cmbLanguage.DataSource = dt
                 Me.cmbLanguage.DisplayMember = dt.Columns("NAME").ToString
                 Me.cmbLanguage.ValueMember = dt.Columns("LANGCODE").ToString
-                Me.cmbLanguage.SelectedValue = "tha"
+                SelectValue(Me.cmbLanguage, "tha")
             End If
 
         Catch ex As Exception
@@ -105,7 +105,7 @@ Public Class FrmAddSrlItem
                 Me.cmbPriority.DataSource = dt
                 Me.cmbPriority.DisplayMember = dt.Columns("PRIONAME").ToString
                 Me.cmbPriority.ValueMember = dt.Columns("PRIOID").ToString
-                Me.cmbPriority.SelectedValue = objClass.GetPrioID()
+                SelectValue(Me.cmbPriority, objClass.GetPrioID())
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", Me.formId, 4, 1) + vbCrLf + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -123,7 +123,7 @@ Public Class FrmAddSrlItem
                 Me.cmbPublisher.DataSource = dt
                 Me.cmbPublisher.DisplayMember = dt.Columns("VDNAME").ToString
                 Me.cmbPublisher.ValueMember = dt.Columns("VDID").ToString
-                Me.cmbPublisher.SelectedValue = "0"
+                SelectValue(Me.cmbPublisher, "0")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", Me.formId, 5, 1) + vbCrLf + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -343,7 +343,7 @@ Public Class FrmAddSrlItem
                 Me.cmbLocation.DataSource = dt
                 Me.cmbLocation.DisplayMember = dt.Columns("LOCATIONNAME").ToString
                 Me.cmbLocation.ValueMember = dt.Columns("LOCATIONID").ToString
-                Me.cmbLocation.SelectedValue = objClass.GetOfficerLocation(BelsaVik.Member.Users.UserID)
+                SelectValue(Me.cmbLocation, objClass.GetOfficerLocation(BelsaVik.Member.Users.UserID))
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", Me.formId, 7, 1) + vbCrLf + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

@@ -43,7 +43,7 @@ Public Class FrmAddTrialDocNo
             Me.cmbVendor.DataSource = dtv
             Me.cmbVendor.DisplayMember = dtv.Columns("VDNAME").ToString
             Me.cmbVendor.ValueMember = dtv.Columns("VDID").ToString
-            Me.cmbVendor.SelectedValue = EDBDT.Rows(0).Item("EDBVDID").ToString
+            SelectValue(Me.cmbVendor, EDBDT.Rows(0).Item("EDBVDID").ToString)
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 1, 1) & vbNewLine & ex.Message, "", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Exclamation)
         End Try

@@ -92,7 +92,7 @@ Public Class FrmAddVendor
                 cmbProvince.DataSource = _pv
                 cmbProvince.DisplayMember = _pv.Columns("PROVNAME").ToString
                 cmbProvince.ValueMember = _pv.Columns("PROVID").ToString
-                cmbProvince.SelectedValue = "10"
+                SelectValue(cmbProvince, "10")
             End If
             ' These zero-height rows hide ckbDoner and ckbEDB, ckbAutoVC, and the currency
             ' selector. The controls still exist and their values are still saved, so Refresh can

@@ -75,7 +75,7 @@ Public Class FrmClearCash
                 cmbVendor.DisplayMember = dt.Columns("VDNAME").ToString
                 cmbVendor.ValueMember = dt.Columns("VDID").ToString
                 ' btnSave treats a selected value of "0" as no vendor chosen.
-                cmbVendor.SelectedValue = "0"
+                SelectValue(cmbVendor, "0")
             End If
 
         Catch ex As Exception
@@ -136,7 +136,7 @@ Public Class FrmClearCash
                 Else
                     ' Selects the vendor of the first item. This needs the combo already bound by
                     ' Load_Vendor.
-                    cmbVendor.SelectedValue = dt.Rows(0)("vdid").ToString
+                    SelectValue(cmbVendor, dt.Rows(0)("vdid").ToString)
                     For i As Integer = 0 To dt.Rows.Count - 1
                         strItem &= dt.Rows(i)("acqitemid").ToString & ","
                     Next

@@ -77,7 +77,7 @@ Public Class FrmContactVendorForTrial
 
                 ' Expects EDBDT to have at least one row. The vendor comes from the first listed
                 ' database only.
-                cmbVendor.SelectedValue = EDBDT.Rows(0).Item("EDBVDID").ToString
+                SelectValue(cmbVendor, EDBDT.Rows(0).Item("EDBVDID").ToString)
 
             End If
 

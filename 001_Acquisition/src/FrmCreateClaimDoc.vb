@@ -39,7 +39,7 @@ Public Class FrmCreateClaimDoc
         Call Load_Vendor()
         ' This runs after Load_Vendor sets DataSource, so it replaces the "0" default with the
         ' order's vendor.
-        cmbVendor.SelectedValue = vdid
+        SelectValue(cmbVendor, vdid)
         Call Load_Resource()
     End Sub
 
@@ -100,7 +100,7 @@ Public Class FrmCreateClaimDoc
             cmbVendor.DataSource = Rdt
             cmbVendor.DisplayMember = Rdt.Columns("VDNAME").ToString
             cmbVendor.ValueMember = Rdt.Columns("VDID").ToString
-            cmbVendor.SelectedValue = "0"
+            SelectValue(cmbVendor, "0")
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 2, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try

@@ -53,7 +53,7 @@ Public Class FrmCreateEDBApvDoc
             cmbVendor.DataSource = vdDt
             cmbVendor.DisplayMember = vdDt.Columns("VDNAME").ToString
             cmbVendor.ValueMember = vdDt.Columns("VDID").ToString
-            cmbVendor.SelectedValue = EDBDT.Rows(0)("EDBVDID").ToString()
+            SelectValue(cmbVendor, EDBDT.Rows(0)("EDBVDID").ToString())
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 2, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try

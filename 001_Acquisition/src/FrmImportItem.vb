@@ -34,7 +34,7 @@ Public Class FrmImportItem
     ''' <summary>
     ''' Read once when the form is created, so every abort file from this form carries that day.
     ''' </summary>
-    Dim _CREATEDATE As String = GetServerDateTime("yyyyMMdd", True)
+    Dim _CREATEDATE As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True)
     Dim rowsCount As Integer = 0
     Dim objClass As New AcqClass
     Dim objResource As New Resource
@@ -668,9 +668,9 @@ Public Class FrmImportItem
     Private Function Insert_CMP(ByVal _book As AcqResourceType.Book) As Boolean
 
         Dim check As Boolean = False
-        Dim _CMPDATE As String = GetServerDateTime("yyyyMMddhhmmss.ff1", False)
-        Dim YEARDAY As String = GetServerDateTime("yyMMdd", True)
-        Dim datetime() As String = GetServerDateTime("yyyyMMdd hhmmss", True).Split(CChar(" "))
+        Dim _CMPDATE As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False)
+        Dim YEARDAY As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd", True)
+        Dim datetime() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(CChar(" "))
 
         Dim db As New DbExecute
         Dim conn As New OracleConnection
@@ -753,9 +753,9 @@ Public Class FrmImportItem
     Private Function Insert_Thanks(ByVal _book As AcqResourceType.Book) As Boolean
 
         Dim check As Boolean = False
-        Dim _CMPDATE As String = GetServerDateTime("yyyyMMddhhmmss.ff1", False)
-        Dim YEARDAY As String = GetServerDateTime("yyMMdd", True)
-        Dim datetime() As String = GetServerDateTime("yyyyMMdd hhmmss", True).Split(CChar(" "))
+        Dim _CMPDATE As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False)
+        Dim YEARDAY As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd", True)
+        Dim datetime() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(CChar(" "))
 
         Dim db As New DbExecute
         Dim conn As New OracleConnection

@@ -93,7 +93,7 @@ Public Class FrmOrderStatistic
                 cmbBudgetYear.DataSource = dt
                 cmbBudgetYear.DisplayMember = dt.Columns("year").ToString
                 cmbBudgetYear.ValueMember = dt.Columns("year").ToString
-                cmbBudgetYear.SelectedValue = getMessage("[ทั้งหมด]")
+                SelectValue(cmbBudgetYear, getMessage("[ทั้งหมด]"))
             Else
                 dr = dt.NewRow()
                 dr("year") = getMessage("[ทั้งหมด]")
@@ -101,7 +101,7 @@ Public Class FrmOrderStatistic
                 cmbBudgetYear.DataSource = dt
                 cmbBudgetYear.DisplayMember = dt.Columns("year").ToString
                 cmbBudgetYear.ValueMember = dt.Columns("year").ToString
-                cmbBudgetYear.SelectedValue = getMessage("[ทั้งหมด]")
+                SelectValue(cmbBudgetYear, getMessage("[ทั้งหมด]"))
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 2, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -431,9 +431,9 @@ Public Class FrmOrderStatistic
             ' The date format follows the culture: a short date for "en", the long-date conversion
             ' otherwise.
             If LocalSettings.Default.SysCulture.ToString = "en" Then
-                r("serverdate") = to_ShortDate(GetServerDateTime("yyyyMMdd", False))
+                r("serverdate") = BelsaVik.Dates.DateTime.to_ShortDate(BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", False))
             Else
-                r("serverdate") = objClass.ConvertLongDate(GetServerDateTime("yyyyMMdd", True))
+                r("serverdate") = objClass.ConvertLongDate(BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True))
             End If
             r("sumqty") = sumqty
             r("sumrecpqty") = sumrecpqty

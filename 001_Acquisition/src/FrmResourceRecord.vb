@@ -55,7 +55,7 @@ Public Class FrmResourceRecord
 
         ' This must come after DataSource, because SelectedValue can only match an id once the
         ' list is bound.
-        cbbKeys.SelectedValue = (ValueGrobal.keyvalue.Name)
+        SelectValue(cbbKeys, (ValueGrobal.keyvalue.Name))
     End Sub
 
     Private Sub tbxKeyword_KeyUp(sender As Object, e As KeyEventArgs) Handles tbxKeyword.KeyUp

@@ -23,7 +23,7 @@ Partial Public Class FrmSelectAcq
                 cmbOfficer.DataSource = DT
                 cmbOfficer.DisplayMember = DT.Columns("name").ToString
                 cmbOfficer.ValueMember = DT.Columns("officerid").ToString
-                cmbOfficer.SelectedValue = "9999"
+                SelectValue(cmbOfficer, "9999")
             End If
         Catch ex As Exception
             ' The code reads 06.formID.15.1; each method uses its own third number.

@@ -545,7 +545,7 @@ Partial Public Class FrmSelectAcq
             For Each r As DataRow In rows
                 If "=" & r("upid").ToString = ITEMUPID OrElse (r("upid").ToString = "" AndAlso ITEMUPID = " is null") Then row = r
             Next
-            cmbMatType.SelectedValue = row("mattypeid").ToString
+            SelectValue(cmbMatType, row("mattypeid").ToString)
             If pnlDetail.Controls.OfType(Of UserControl).Count = 0 Then ClearControl(GlobalVar.EditMode.View)
             ShowResource(pnlDetail, row)
             BudgetID = row("upid").ToString
@@ -733,9 +733,10 @@ Partial Public Class FrmSelectAcq
 
     Private Sub dgvSuggestion_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgvSuggestion.SelectionChanged
         If dgvSuggestion.CurrentRow Is Nothing Then Exit Sub
-        ACQBIBID = dgvSuggestion.CurrentRow.Cells("ColACQBIBID").Value.ToString
-        ACQITEMID = dgvSuggestion.CurrentRow.Cells("ColACQITEMID").Value.ToString
-        ITEMUPID = dgvSuggestion.CurrentRow.Cells("Colupid").Value.ToString
+        ' Rows.Add raises this before the new row's cells are filled, so a cell may be Nothing.
+        ACQBIBID = Convert.ToString(dgvSuggestion.CurrentRow.Cells("ColACQBIBID").Value)
+        ACQITEMID = Convert.ToString(dgvSuggestion.CurrentRow.Cells("ColACQITEMID").Value)
+        ITEMUPID = Convert.ToString(dgvSuggestion.CurrentRow.Cells("Colupid").Value)
         ITEMUPID = If(ITEMUPID = "", " is null", "=" & ITEMUPID)
         If Not editmode Then Load_Detail()
     End Sub

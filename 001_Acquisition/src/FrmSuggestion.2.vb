@@ -141,7 +141,7 @@ Partial Public Class FrmSuggestion
                 cmbCycle.DataSource = dataTable
                 cmbCycle.DisplayMember = dataTable.Columns("CYCDESC").ToString()
                 cmbCycle.ValueMember = dataTable.Columns("CYCID").ToString()
-                cmbCycle.SelectedValue = "9999"
+                SelectValue(cmbCycle, "9999")
             Else
                 Dim dr As DataRow = dataTable.NewRow
                 dr("CYCID") = "9999"
@@ -150,7 +150,7 @@ Partial Public Class FrmSuggestion
                 cmbCycle.DataSource = dataTable
                 cmbCycle.DisplayMember = dataTable.Columns("CYCDESC").ToString()
                 cmbCycle.ValueMember = dataTable.Columns("CYCID").ToString()
-                cmbCycle.SelectedValue = "9999"
+                SelectValue(cmbCycle, "9999")
             End If
         Catch ex As Exception
             ' The code shown is "06", then formID, then a per-loader number, then 1. The loader
@@ -195,7 +195,7 @@ Partial Public Class FrmSuggestion
                 cmbPatron.DataSource = dataTable
                 cmbPatron.DisplayMember = dataTable.Columns("USERSUGGEST").ToString()
                 cmbPatron.ValueMember = dataTable.Columns("SUGGESTUSERID").ToString()
-                cmbPatron.SelectedValue = "9999"
+                SelectValue(cmbPatron, "9999")
             Else
                 Dim dr As DataRow = dataTable.NewRow
                 dr("SUGGESTUSERID") = "9999"
@@ -204,7 +204,7 @@ Partial Public Class FrmSuggestion
                 cmbPatron.DataSource = dataTable
                 cmbPatron.DisplayMember = dataTable.Columns("USERSUGGEST").ToString()
                 cmbPatron.ValueMember = dataTable.Columns("SUGGESTUSERID").ToString()
-                cmbPatron.SelectedValue = "9999"
+                SelectValue(cmbPatron, "9999")
             End If
         Catch ex As Exception
             Dim sMessage As String = String.Format("{0}.{1}.{2}.{3}", "06", formID, 2, 1)
@@ -247,7 +247,7 @@ Partial Public Class FrmSuggestion
                 cmbSearchBudget.DataSource = dataTable
                 cmbSearchBudget.DisplayMember = dataTable.Columns("UNITNAME").ToString()
                 cmbSearchBudget.ValueMember = dataTable.Columns("UPID").ToString()
-                cmbSearchBudget.SelectedValue = "9999"
+                SelectValue(cmbSearchBudget, "9999")
             Else
                 Dim dr As DataRow = dataTable.NewRow
                 dr("UPID") = "9999"
@@ -256,7 +256,7 @@ Partial Public Class FrmSuggestion
                 cmbSearchBudget.DataSource = dataTable
                 cmbSearchBudget.DisplayMember = dataTable.Columns("UNITNAME").ToString()
                 cmbSearchBudget.ValueMember = dataTable.Columns("UPID").ToString()
-                cmbSearchBudget.SelectedValue = "9999"
+                SelectValue(cmbSearchBudget, "9999")
             End If
         Catch ex As Exception
             Dim sMessage As String = String.Format("{0}.{1}.{2}.{3}", "06", formID, 3, 1)
@@ -281,7 +281,7 @@ Partial Public Class FrmSuggestion
                 cmblocation.DataSource = dataTable
                 cmblocation.DisplayMember = dataTable.Columns("LOCATIONNAME").ToString()
                 cmblocation.ValueMember = dataTable.Columns("LOCATIONID").ToString()
-                cmblocation.SelectedValue = "9999"
+                SelectValue(cmblocation, "9999")
             End If
         Catch ex As Exception
             Dim sMessage As String = String.Format("{0}.{1}.{2}.{3}", "06", formID, 4, 1)
@@ -321,7 +321,7 @@ Partial Public Class FrmSuggestion
                 cmbSearchPriority.DataSource = dataTable
                 cmbSearchPriority.DisplayMember = dataTable.Columns("PRIONAME").ToString()
                 cmbSearchPriority.ValueMember = dataTable.Columns("PRIOID").ToString()
-                cmbSearchPriority.SelectedValue = "9999"
+                SelectValue(cmbSearchPriority, "9999")
             End If
         Catch ex As Exception
             Dim sMessage As String = String.Format("{0}.{1}.{2}.{3}", "06", formID, 6, 1)

@@ -201,10 +201,10 @@ Partial Public Class FrmSuggestion
     End Sub
     Private Sub txtClearSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         txtSearch.Text = ""
-        Me.cmblocation.SelectedValue = "9999"
-        Me.cmbSearchBudget.SelectedValue = "9999"
-        Me.cmbPatron.SelectedValue = "9999"
-        Me.cmbCycle.SelectedValue = "9999"
+        SelectValue(Me.cmblocation, "9999")
+        SelectValue(Me.cmbSearchBudget, "9999")
+        SelectValue(Me.cmbPatron, "9999")
+        SelectValue(Me.cmbCycle, "9999")
         ModeSearch = False
     End Sub
 
@@ -393,11 +393,11 @@ Partial Public Class FrmSuggestion
 
     Private Sub btnClearSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         txtSearch.Text = ""
-        Me.cmblocation.SelectedValue = "9999"
-        Me.cmbSearchBudget.SelectedValue = "9999"
-        Me.cmbPatron.SelectedValue = "9999"
-        Me.cmbCycle.SelectedValue = "9999"
-        Me.cmbSearchPriority.SelectedValue = "9999"
+        SelectValue(Me.cmblocation, "9999")
+        SelectValue(Me.cmbSearchBudget, "9999")
+        SelectValue(Me.cmbPatron, "9999")
+        SelectValue(Me.cmbCycle, "9999")
+        SelectValue(Me.cmbSearchPriority, "9999")
         ModeSearch = False
     End Sub
 
@@ -590,7 +590,7 @@ Partial Public Class FrmSuggestion
             Dim dt As DataTable = objResource.QuerySuggestion(1, SGID, 99, "", "9999", "9999", "9999", "9999", "", "", "9999", acqSort.Defaultvalue)
             If dt Is Nothing OrElse dt.Rows.Count = 0 Then Exit Sub
             Dim row As DataRow = dt.Rows(0)
-            cmbMatType.SelectedValue = row("MATTYPEID").ToString
+            SelectValue(cmbMatType, row("MATTYPEID").ToString)
             If pnlDetail.Controls.OfType(Of UserControl).Count = 0 Then ClearControl(GlobalVar.EditMode.View)
             ShowResource(pnlDetail, row)
             UserID = row("SUGGESTUSERID").ToString

@@ -27,8 +27,8 @@ Module ResourceDetail
                     .txtBookTitle.Text = Cell(row, "TITLE", "SGTITLE") : .txtAuthor.Text = Cell(row, "AUTHOR", "SGAUTHOR")
                     .txtISBN.Text = Cell(row, "ISBN", "SGISBN") : .txtEdition.Text = Cell(row, "EDITION", "SGEDITION")
                     .txtUnit.Text = Cell(row, "UNIT") : .txtYear.Text = Cell(row, "YEAR", "SGYEAR")
-                    .cmbPublisher.SelectedValue = publisher : .cmbLanguage.SelectedValue = Cell(row, "LANGCODE")
-                    .cmbPriority.SelectedValue = Cell(row, "PRIOID") : .txtQuantity.Text = Cell(row, "QUANTITY", "SGQUANTITY")
+                    SelectValue(.cmbPublisher, publisher) : SelectValue(.cmbLanguage, Cell(row, "LANGCODE"))
+                    SelectValue(.cmbPriority, Cell(row, "PRIOID")) : .txtQuantity.Text = Cell(row, "QUANTITY", "SGQUANTITY")
                     .txtReason.Text = Cell(row, "REASON", "SGREASON") : .txtNote.Text = Cell(row, "NOTE")
                     .txtPrice.Text = Money(Cell(row, "PRICE", "SGPRICE")) : .txtNetprice.Text = Money(Cell(row, "NETPRICE", "SGNETPRICE"))
                 End With
@@ -37,22 +37,22 @@ Module ResourceDetail
                     .txtBookTitle.Text = Cell(row, "TITLE", "SGTITLE") : .txtAuthor.Text = Cell(row, "AUTHOR", "SGAUTHOR")
                     .txtISBN.Text = Cell(row, "ISBN", "SGISBN") : .txtEdition.Text = Cell(row, "EDITION", "SGEDITION")
                     .txtUnit.Text = Cell(row, "UNIT") : .txtYear.Text = Cell(row, "YEAR", "SGYEAR")
-                    .cmbPublisher.SelectedValue = publisher : .cmbLanguage.SelectedValue = Cell(row, "LANGCODE")
-                    .cmbPriority.SelectedValue = Cell(row, "PRIOID") : .txtQuantity.Text = Cell(row, "QUANTITY", "SGQUANTITY")
+                    SelectValue(.cmbPublisher, publisher) : SelectValue(.cmbLanguage, Cell(row, "LANGCODE"))
+                    SelectValue(.cmbPriority, Cell(row, "PRIOID")) : .txtQuantity.Text = Cell(row, "QUANTITY", "SGQUANTITY")
                     .txtReason.Text = Cell(row, "REASON", "SGREASON")
                     .txtPrice.Text = Money(Cell(row, "PRICE", "SGPRICE")) : .txtNetprice.Text = Money(Cell(row, "NETPRICE", "SGNETPRICE"))
-                    .txtSystem.Text = Cell(row, "SYSTEMREQUIRE") : .cmbType.SelectedValue = Cell(row, "MEDIATYPE")
+                    .txtSystem.Text = Cell(row, "SYSTEMREQUIRE") : SelectValue(.cmbType, Cell(row, "MEDIATYPE"))
                 End With
             ElseIf TypeOf ctl Is UcComputerFile Then
                 With DirectCast(ctl, UcComputerFile)
                     .txtBookTitle.Text = Cell(row, "TITLE", "SGTITLE") : .txtAuthor.Text = Cell(row, "AUTHOR", "SGAUTHOR")
                     .txtISBN.Text = Cell(row, "ISBN", "SGISBN") : .txtEdition.Text = Cell(row, "EDITION", "SGEDITION")
                     .txtUnit.Text = Cell(row, "UNIT") : .txtYear.Text = Cell(row, "YEAR", "SGYEAR")
-                    .cmbPublisher.SelectedValue = publisher : .cmbLanguage.SelectedValue = Cell(row, "LANGCODE")
-                    .cmbPriority.SelectedValue = Cell(row, "PRIOID") : .txtQuantity.Text = Cell(row, "QUANTITY", "SGQUANTITY")
+                    SelectValue(.cmbPublisher, publisher) : SelectValue(.cmbLanguage, Cell(row, "LANGCODE"))
+                    SelectValue(.cmbPriority, Cell(row, "PRIOID")) : .txtQuantity.Text = Cell(row, "QUANTITY", "SGQUANTITY")
                     .txtReason.Text = Cell(row, "REASON", "SGREASON")
                     .txtPrice.Text = Money(Cell(row, "PRICE", "SGPRICE")) : .txtNetprice.Text = Money(Cell(row, "NETPRICE", "SGNETPRICE"))
-                    .txtSystem.Text = Cell(row, "SYSTEMREQUIRE") : .cmbType.SelectedValue = Cell(row, "MEDIATYPE")
+                    .txtSystem.Text = Cell(row, "SYSTEMREQUIRE") : SelectValue(.cmbType, Cell(row, "MEDIATYPE"))
                 End With
             End If
         Next

@@ -201,9 +201,9 @@ Public Class UcCMPSerial
         Bind(cmbPublisher, db.GetRows(vendor.QueryPublisher("")), "vdid", "vdname", "0", BelsaVik.MessageLanguage.getMessage(Me.GetType, "[เลือก]"))
         Bind(cmbFreq, New AcqSerialClass().QueryFreq(), "freqid", "freqdesc", Nothing, Nothing)
         Bind(cmbLanguage, db.GetRows(policy.Language), "LANGCODE", "NAME", Nothing, Nothing)
-        cmbLanguage.SelectedValue = "tha"
+        SelectValue(cmbLanguage, "tha")
         Bind(cmbPriority, db.GetRows(policy.Priority), "PRIOID", "PRIONAME", Nothing, Nothing)
-        cmbPriority.SelectedValue = New AcqClass().GetPrioID
+        SelectValue(cmbPriority, New AcqClass().GetPrioID)
         txtReason.Text = BelsaVik.MessageLanguage.getMessage(Me.GetType, "ใช้เพื่อค้นคว้าเพิ่มเติม")
     End Sub
 

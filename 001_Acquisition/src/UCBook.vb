@@ -126,7 +126,7 @@ Public Class UcBook
             cmbLanguage.ValueMember = dt.Columns("LANGCODE").ToString
 
             ' Selects by LANGCODE, not by the displayed name.
-            cmbLanguage.SelectedValue = "tha"
+            SelectValue(cmbLanguage, "tha")
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 1, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
@@ -147,7 +147,7 @@ Public Class UcBook
             cmbPriority.DisplayMember = dt.Columns("PRIONAME").ToString
             cmbPriority.ValueMember = dt.Columns("PRIOID").ToString
 
-            cmbPriority.SelectedValue = objClass.GetPrioID
+            SelectValue(cmbPriority, objClass.GetPrioID)
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 2, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
@@ -168,7 +168,7 @@ Public Class UcBook
             cmbPublisher.ValueMember = dt.Columns("VDID").ToString
 
             ' Selects by VDID, so reloading after adding a publisher resets the choice to "0".
-            cmbPublisher.SelectedValue = "0"
+            SelectValue(cmbPublisher, "0")
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 3, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub

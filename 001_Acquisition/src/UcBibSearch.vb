@@ -52,7 +52,7 @@ Public Class UcBibSearch
                 cmbLocation.DataSource = dt
                 cmbLocation.DisplayMember = dt.Columns("LOCATIONNAME").ToString
                 cmbLocation.ValueMember = dt.Columns("LOCATIONID").ToString
-                cmbLocation.SelectedValue = objclass.GetOfficerLocation(Users.UserID)
+                SelectValue(cmbLocation, objclass.GetOfficerLocation(Users.UserID))
             End If
 
         Catch ex As Exception
@@ -271,7 +271,7 @@ Public Class UcBibSearch
                 cmbPatron.DataSource = dt
                 cmbPatron.DisplayMember = dt.Columns("USERSUGGEST").ToString
                 cmbPatron.ValueMember = dt.Columns("PATRONID").ToString
-                cmbPatron.SelectedValue = "9999"
+                SelectValue(cmbPatron, "9999")
             Else
                 dr = dt.NewRow
                 dr("PATRONID") = "9999"
@@ -280,7 +280,7 @@ Public Class UcBibSearch
                 cmbPatron.DataSource = dt
                 cmbPatron.DisplayMember = dt.Columns("USERSUGGEST").ToString
                 cmbPatron.ValueMember = dt.Columns("PATRONID").ToString
-                cmbPatron.SelectedValue = "9999"
+                SelectValue(cmbPatron, "9999")
             End If
 
         Catch ex As Exception

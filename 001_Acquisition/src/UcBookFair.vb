@@ -140,7 +140,7 @@ Public Class UcBookFair
             Me.cmbLanguage.DataSource = dt
             Me.cmbLanguage.DisplayMember = dt.Columns("NAME").ToString
             Me.cmbLanguage.ValueMember = dt.Columns("LANGCODE").ToString
-            Me.cmbLanguage.SelectedValue = "tha"
+            SelectValue(Me.cmbLanguage, "tha")
 
         Catch ex As Exception
             ' The error code reads "06.<formId>.<method>.<step>". Method is 1 for language, 2 for
@@ -164,7 +164,7 @@ Public Class UcBookFair
             Me.cmbPriority.DataSource = dt
             Me.cmbPriority.DisplayMember = dt.Columns("PRIONAME").ToString
             Me.cmbPriority.ValueMember = dt.Columns("PRIOID").ToString
-            Me.cmbPriority.SelectedValue = objClass.GetPrioID
+            SelectValue(Me.cmbPriority, objClass.GetPrioID)
 
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 2, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -192,7 +192,7 @@ Public Class UcBookFair
             Me.cmbPublisher.DisplayMember = dt.Columns("VDNAME").ToString
             ' Code
             Me.cmbPublisher.ValueMember = dt.Columns("VDID").ToString
-            Me.cmbPublisher.SelectedValue = "0"
+            SelectValue(Me.cmbPublisher, "0")
 
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 3, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)

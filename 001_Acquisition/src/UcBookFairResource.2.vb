@@ -117,7 +117,7 @@ Partial Public Class UcBookFairResource
                 cmbCycle.DisplayMember = dt.Columns("CYCDESC").ToString
                 cmbCycle.ValueMember = dt.Columns("CYCID").ToString
                 ' Selecting "9999" makes [ทั้งหมด] the default, whatever its position in the list.
-                cmbCycle.SelectedValue = "9999"
+                SelectValue(cmbCycle, "9999")
             End If
         Catch ex As Exception
             ' Cycle load failures report code 06.<formID>.1.1. The patron load uses 2.1.
@@ -138,7 +138,7 @@ Partial Public Class UcBookFairResource
                 cmbPatron.DataSource = dt
                 cmbPatron.DisplayMember = dt.Columns("USERSUGGEST").ToString
                 cmbPatron.ValueMember = dt.Columns("PATRONID").ToString
-                cmbPatron.SelectedValue = "9999"
+                SelectValue(cmbPatron, "9999")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 2, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

@@ -76,7 +76,7 @@ Public Class UcBookFairResourceGroup
                 cmblocation.ValueMember = dt.Columns("LOCATIONID").ToString
                 ' Preselects the officer's location. If the table came back empty, the method
                 ' returned before binding and the combo stays unbound.
-                cmblocation.SelectedValue = objClass.GetOfficerLocation(BelsaVik.Member.Users.UserID)
+                SelectValue(cmblocation, objClass.GetOfficerLocation(BelsaVik.Member.Users.UserID))
             End If
         Catch ex As Exception
             ' The third number identifies the method: 1 location, 2 priority, 3 query, 4 paging, 5
@@ -105,7 +105,7 @@ Public Class UcBookFairResourceGroup
                 cmbSearchPriority.ValueMember = dt.Columns("PRIOID").ToString
 
                 ' Priority filter starts at "all".
-                cmbSearchPriority.SelectedValue = "9999"
+                SelectValue(cmbSearchPriority, "9999")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 2, 1) & vbCrLf & ex.Message, String.Empty, MessageBoxButtons.OK, MessageBoxIcon.Warning)

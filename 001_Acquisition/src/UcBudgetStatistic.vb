@@ -43,7 +43,7 @@ Public Class UcBudgetStatistic
             cmbBudgetYear.DataSource = dt
             cmbBudgetYear.DisplayMember = dt.Columns("year").ToString
             cmbBudgetYear.ValueMember = dt.Columns("year").ToString
-            cmbBudgetYear.SelectedValue = MessageLanguage.getMessage(Me.GetType(), "[ทั้งหมด]")
+            SelectValue(cmbBudgetYear, MessageLanguage.getMessage(Me.GetType(), "[ทั้งหมด]"))
         Catch ex As Exception
             ' The second number in the code shown to the user tells which method failed: 1 here, 2
             ' for Load_location, 3 for QueryStatistic.

@@ -101,7 +101,7 @@ Public Class UcCMPBook
             cmbLanguage.DataSource = dt
             cmbLanguage.DisplayMember = dt.Columns("NAME").ToString
             cmbLanguage.ValueMember = dt.Columns("LANGCODE").ToString
-            cmbLanguage.SelectedValue = "tha"
+            SelectValue(cmbLanguage, "tha")
         Catch ex As Exception
             ' The message prefix is "06.<formId>.<n>.1". Each loader uses its own n from 1 to 4,
             ' which shows which list failed.
@@ -123,7 +123,7 @@ Public Class UcCMPBook
             cmbPriority.ValueMember = dt.Columns("PRIOID").ToString
             ' The default priority comes from AcqClass and is applied only after DataSource and
             ' ValueMember are set.
-            cmbPriority.SelectedValue = objClass.GetPrioID
+            SelectValue(cmbPriority, objClass.GetPrioID)
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 2, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
@@ -142,7 +142,7 @@ Public Class UcCMPBook
             cmbPublisher.DisplayMember = dt.Columns("VDNAME").ToString
             cmbPublisher.ValueMember = dt.Columns("VDID").ToString
             ' The default publisher is the row whose VDID is "0".
-            cmbPublisher.SelectedValue = "0"
+            SelectValue(cmbPublisher, "0")
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 3, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
@@ -160,7 +160,7 @@ Public Class UcCMPBook
             cmbDoner.DisplayMember = dt.Columns("VDNAME").ToString
             cmbDoner.ValueMember = dt.Columns("VDID").ToString
             ' The default donor is the row whose VDID is "0".
-            cmbDoner.SelectedValue = "0"
+            SelectValue(cmbDoner, "0")
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 4, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try

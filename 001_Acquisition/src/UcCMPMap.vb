@@ -62,7 +62,7 @@ Public Class UcCMPMap
                 ' so ToString throws, and the Catch below reports it.
                 Me.cmbType.DisplayMember = dt.Columns("TYPENAME").ToString
                 Me.cmbType.ValueMember = dt.Columns("TYPEID").ToString
-                Me.cmbType.SelectedValue = "0"
+                SelectValue(Me.cmbType, "0")
 
             End If
         Catch ex As Exception
@@ -132,7 +132,7 @@ Public Class UcCMPMap
                 Me.cmbLanguage.DataSource = dt
                 Me.cmbLanguage.DisplayMember = dt.Columns("NAME").ToString
                 Me.cmbLanguage.ValueMember = dt.Columns("LANGCODE").ToString
-                Me.cmbLanguage.SelectedValue = "tha"
+                SelectValue(Me.cmbLanguage, "tha")
 
             End If
         Catch ex As Exception
@@ -152,7 +152,7 @@ Public Class UcCMPMap
                 Me.cmbPriority.DataSource = dt
                 Me.cmbPriority.DisplayMember = dt.Columns("PRIONAME").ToString
                 Me.cmbPriority.ValueMember = dt.Columns("PRIOID").ToString
-                Me.cmbPriority.SelectedValue = objClass.GetPrioID
+                SelectValue(Me.cmbPriority, objClass.GetPrioID)
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 3, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -171,7 +171,7 @@ Public Class UcCMPMap
                 Me.cmbPublisher.DataSource = dt
                 Me.cmbPublisher.DisplayMember = dt.Columns("VDNAME").ToString
                 Me.cmbPublisher.ValueMember = dt.Columns("VDID").ToString
-                Me.cmbPublisher.SelectedValue = "0"
+                SelectValue(Me.cmbPublisher, "0")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 4, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -190,7 +190,7 @@ Public Class UcCMPMap
                 Me.cmbDoner.DataSource = dt
                 Me.cmbDoner.DisplayMember = dt.Columns("VDNAME").ToString
                 Me.cmbDoner.ValueMember = dt.Columns("VDID").ToString
-                Me.cmbDoner.SelectedValue = "0"
+                SelectValue(Me.cmbDoner, "0")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 5, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

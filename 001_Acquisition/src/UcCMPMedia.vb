@@ -62,7 +62,7 @@ Public Class UcCMPMedia
                 cmbType.ValueMember = dt.Columns("TYPEID").ToString()
                 ' The default selection is set only after ValueMember, because SelectedValue is
                 ' matched against that column.
-                cmbType.SelectedValue = "0"
+                SelectValue(cmbType, "0")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 1, 1) + vbCrLf + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -123,7 +123,7 @@ Public Class UcCMPMedia
                 cmbLanguage.DisplayMember = dt.Columns("NAME").ToString()
                 cmbLanguage.ValueMember = dt.Columns("LANGCODE").ToString()
                 ' The language list starts on the "tha" code.
-                cmbLanguage.SelectedValue = "tha"
+                SelectValue(cmbLanguage, "tha")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 2, 1) + vbCrLf + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -142,7 +142,7 @@ Public Class UcCMPMedia
                 cmbPriority.DisplayMember = dt.Columns("PRIONAME").ToString()
                 cmbPriority.ValueMember = dt.Columns("PRIOID").ToString()
                 ' The default priority comes from objClass.GetPrioID, not from the query result.
-                cmbPriority.SelectedValue = objClass.GetPrioID
+                SelectValue(cmbPriority, objClass.GetPrioID)
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 3, 1) + vbCrLf + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -160,7 +160,7 @@ Public Class UcCMPMedia
                 cmbPublisher.DataSource = dt
                 cmbPublisher.DisplayMember = dt.Columns("VDNAME").ToString()
                 cmbPublisher.ValueMember = dt.Columns("VDID").ToString()
-                cmbPublisher.SelectedValue = "0"
+                SelectValue(cmbPublisher, "0")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 4, 1) + vbCrLf + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -178,7 +178,7 @@ Public Class UcCMPMedia
                 cmbDoner.DataSource = dt
                 cmbDoner.DisplayMember = dt.Columns("VDNAME").ToString()
                 cmbDoner.ValueMember = dt.Columns("VDID").ToString()
-                cmbDoner.SelectedValue = "0"
+                SelectValue(cmbDoner, "0")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 5, 1) + vbCrLf + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)

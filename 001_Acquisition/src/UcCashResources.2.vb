@@ -99,7 +99,7 @@ Partial Public Class UcCashResources
 
     Private Sub Load_location()
         BindAll(cmblocation, Rows(objPolicy.Location()), "LOCATIONID", "LOCATIONNAME", BelsaVik.MessageLanguage.getMessage(Me.GetType, "[ทั้งหมด]"))
-        cmblocation.SelectedValue = objClass.GetOfficerLocation(BelsaVik.Member.Users.UserID)
+        SelectValue(cmblocation, objClass.GetOfficerLocation(BelsaVik.Member.Users.UserID))
     End Sub
 
     Private Sub Load_BudgetSearch()
@@ -200,7 +200,7 @@ Partial Public Class UcCashResources
     Private Sub btnClearSearch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnClearSearch.Click
         txtSearch.Text = ""
         For Each cmb As ComboBox In New ComboBox() {cmbSearchBudget, cmbCycle, cmbPatron, cmbSPrio, cmblocation}
-            cmb.SelectedValue = "9999"
+            SelectValue(cmb, "9999")
         Next
         ModeSearch = False
     End Sub
@@ -282,7 +282,7 @@ Partial Public Class UcCashResources
         ITEMUPID = dgvSuggestion.CurrentRow.Cells("Colupid").Value.ToString
         For Each row As DataRow In SGDT.Select("acqbibid = " & ACQBIBID)
             If row("upid").ToString <> ITEMUPID Then Continue For
-            cmbMatType.SelectedValue = row("mattypeid").ToString
+            SelectValue(cmbMatType, row("mattypeid").ToString)
             ShowResource(pnlDetail, row)
             ShowBudget(row, txtBName, txtBCode, txtBAmount, txtBBalance, txtBBalanceTemp)
             memberid = row("patronid").ToString

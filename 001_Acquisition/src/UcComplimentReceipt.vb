@@ -66,7 +66,7 @@ Public Class UcComplimentReceipt
                 cmblocation.DisplayMember = (dt.Columns("LOCATIONNAME").ToString())
                 cmblocation.ValueMember = (dt.Columns("LOCATIONID").ToString())
 
-                cmblocation.SelectedValue = objClass.GetOfficerLocation(Member.Users.UserID)
+                SelectValue(cmblocation, objClass.GetOfficerLocation(Member.Users.UserID))
             End If
 
         Catch ex As Exception
@@ -118,7 +118,7 @@ Public Class UcComplimentReceipt
                 cmbSearchVendor.ValueMember = (dt.Columns("VDID").ToString())
 
                 ' Donor filtering starts at the all-donors entry.
-                cmbSearchVendor.SelectedValue = "9999"
+                SelectValue(cmbSearchVendor, "9999")
             Else
                 rowVD = dt.NewRow
                 rowVD("VDID") = "9999"
@@ -128,7 +128,7 @@ Public Class UcComplimentReceipt
                 cmbSearchVendor.DisplayMember = (dt.Columns("VDNAME").ToString())
                 cmbSearchVendor.ValueMember = (dt.Columns("VDID").ToString())
 
-                cmbSearchVendor.SelectedValue = "9999"
+                SelectValue(cmbSearchVendor, "9999")
             End If
 
         Catch ex As Exception
@@ -594,8 +594,8 @@ Public Class UcComplimentReceipt
         txtSearch.Text = ""
         ' This resets both combo boxes to the all-entries row. It does not rerun the search or
         ' change the status radio buttons.
-        cmblocation.SelectedValue = "9999"
-        cmbSearchVendor.SelectedValue = "9999"
+        SelectValue(cmblocation, "9999")
+        SelectValue(cmbSearchVendor, "9999")
 
     End Sub
 

@@ -75,7 +75,7 @@ Partial Public Class UcComplimentResource
                 Me.cmblocation.ValueMember = dtLocation.Columns("LOCATIONID").ToString
                 ' This preselects the officer's own location, the same value Refresh passes to
                 ' Query_CMP.
-                Me.cmblocation.SelectedValue = objClass.GetOfficerLocation(Member.Users.UserID)
+                SelectValue(Me.cmblocation, objClass.GetOfficerLocation(Member.Users.UserID))
             End If
         Catch ex As Exception
             ' The middle number in each error code ("1" here, "2" to "5" elsewhere) tells which
@@ -100,7 +100,7 @@ Partial Public Class UcComplimentResource
                 Me.cmbSearchVendor.DataSource = dtDoner
                 Me.cmbSearchVendor.DisplayMember = dtDoner.Columns("VDNAME").ToString
                 Me.cmbSearchVendor.ValueMember = dtDoner.Columns("VDID").ToString
-                Me.cmbSearchVendor.SelectedValue = "9999"
+                SelectValue(Me.cmbSearchVendor, "9999")
             Else
                 Dim dr As DataRow
                 dr = dtDoner.NewRow
@@ -110,7 +110,7 @@ Partial Public Class UcComplimentResource
                 Me.cmbSearchVendor.DataSource = dtDoner
                 Me.cmbSearchVendor.DisplayMember = dtDoner.Columns("VDNAME").ToString
                 Me.cmbSearchVendor.ValueMember = dtDoner.Columns("VDID").ToString
-                Me.cmbSearchVendor.SelectedValue = "9999"
+                SelectValue(Me.cmbSearchVendor, "9999")
 
             End If
         Catch ex As Exception

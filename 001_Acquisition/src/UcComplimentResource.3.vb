@@ -176,19 +176,19 @@ Partial Public Class UcComplimentResource
                                 ' An empty vdid or SGPUBLISHER selects the item whose value is
                                 ' "9999".
                                 If dt.Rows(i)("vdid").ToString = "" Then
-                                    obj.cmbDoner.SelectedValue = "9999"
+                                    SelectValue(obj.cmbDoner, "9999")
                                 Else
-                                    obj.cmbDoner.SelectedValue = dt.Rows(i)("vdid").ToString
+                                    SelectValue(obj.cmbDoner, dt.Rows(i)("vdid").ToString)
                                 End If
 
                                 If dt.Rows(i)("SGPUBLISHER").ToString = "" Then
-                                    obj.cmbPublisher.SelectedValue = "9999"
+                                    SelectValue(obj.cmbPublisher, "9999")
                                 Else
-                                    obj.cmbPublisher.SelectedValue = dt.Rows(i)("SGPUBLISHER").ToString
+                                    SelectValue(obj.cmbPublisher, dt.Rows(i)("SGPUBLISHER").ToString)
                                 End If
 
-                                obj.cmbLanguage.SelectedValue = dt.Rows(i)("langcode").ToString
-                                obj.cmbPriority.SelectedValue = dt.Rows(i)("PRIOID").ToString
+                                SelectValue(obj.cmbLanguage, dt.Rows(i)("langcode").ToString)
+                                SelectValue(obj.cmbPriority, dt.Rows(i)("PRIOID").ToString)
                                 obj.txtQuantity.Text = dt.Rows(i)("sgquantity").ToString
                                 obj.txtReason.Text = dt.Rows(i)("sgREASON").ToString
                             End If
@@ -230,23 +230,23 @@ Partial Public Class UcComplimentResource
                                 objMap.txtYear.Text = dt.Rows(i)("sgYEAR").ToString
 
                                 If dt.Rows(i)("vdid").ToString = "" Then
-                                    objMap.cmbDoner.SelectedValue = "9999"
+                                    SelectValue(objMap.cmbDoner, "9999")
                                 Else
-                                    objMap.cmbDoner.SelectedValue = dt.Rows(i)("vdid").ToString
+                                    SelectValue(objMap.cmbDoner, dt.Rows(i)("vdid").ToString)
                                 End If
 
                                 If dt.Rows(i)("SGPUBLISHER").ToString = "" Then
-                                    objMap.cmbPublisher.SelectedValue = "9999"
+                                    SelectValue(objMap.cmbPublisher, "9999")
                                 Else
-                                    objMap.cmbPublisher.SelectedValue = dt.Rows(i)("SGPUBLISHER").ToString
+                                    SelectValue(objMap.cmbPublisher, dt.Rows(i)("SGPUBLISHER").ToString)
                                 End If
 
-                                objMap.cmbLanguage.SelectedValue = dt.Rows(i)("langcode").ToString
-                                objMap.cmbPriority.SelectedValue = dt.Rows(i)("PRIOID").ToString
+                                SelectValue(objMap.cmbLanguage, dt.Rows(i)("langcode").ToString)
+                                SelectValue(objMap.cmbPriority, dt.Rows(i)("PRIOID").ToString)
                                 objMap.txtQuantity.Text = dt.Rows(i)("sgquantity").ToString
                                 objMap.txtReason.Text = dt.Rows(i)("sgREASON").ToString
                                 objMap.txtSystem.Text = dt.Rows(i)("systemrequire").ToString
-                                objMap.cmbType.SelectedValue = dt.Rows(i)("mediatype").ToString
+                                SelectValue(objMap.cmbType, dt.Rows(i)("mediatype").ToString)
 
                             End If
                         Next
@@ -281,21 +281,21 @@ Partial Public Class UcComplimentResource
                                 obj.txtUnit.Text = dt.Rows(i)("UNIT").ToString
                                 obj.txtYear.Text = dt.Rows(i)("sgYEAR").ToString
                                 If dt.Rows(i)("vdid").ToString = "" Then
-                                    obj.cmbDoner.SelectedValue = "9999"
+                                    SelectValue(obj.cmbDoner, "9999")
                                 Else
-                                    obj.cmbDoner.SelectedValue = dt.Rows(i)("vdid").ToString
+                                    SelectValue(obj.cmbDoner, dt.Rows(i)("vdid").ToString)
                                 End If
                                 If dt.Rows(i)("SGPUBLISHER").ToString = "" Then
-                                    obj.cmbPublisher.SelectedValue = "9999"
+                                    SelectValue(obj.cmbPublisher, "9999")
                                 Else
-                                    obj.cmbPublisher.SelectedValue = dt.Rows(i)("SGPUBLISHER").ToString
+                                    SelectValue(obj.cmbPublisher, dt.Rows(i)("SGPUBLISHER").ToString)
                                 End If
-                                obj.cmbLanguage.SelectedValue = dt.Rows(i)("langcode").ToString
-                                obj.cmbPriority.SelectedValue = dt.Rows(i)("PRIOID").ToString
+                                SelectValue(obj.cmbLanguage, dt.Rows(i)("langcode").ToString)
+                                SelectValue(obj.cmbPriority, dt.Rows(i)("PRIOID").ToString)
                                 obj.txtQuantity.Text = dt.Rows(i)("sgquantity").ToString
                                 obj.txtReason.Text = dt.Rows(i)("sgREASON").ToString
                                 obj.txtSystem.Text = dt.Rows(i)("systemrequire").ToString
-                                obj.cmbType.SelectedValue = dt.Rows(i)("mediatype").ToString
+                                SelectValue(obj.cmbType, dt.Rows(i)("mediatype").ToString)
                             End If
                         Next
                 End Select

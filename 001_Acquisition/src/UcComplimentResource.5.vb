@@ -391,8 +391,8 @@ Partial Public Class UcComplimentResource
     Private Sub btnClearSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearSearch.Click
         ModeSearch = False
         txtSearch.Text = ""
-        cmblocation.SelectedValue = "9999"
-        cmbSearchVendor.SelectedValue = "9999"
+        SelectValue(cmblocation, "9999")
+        SelectValue(cmbSearchVendor, "9999")
     End Sub
 
     Private Sub dgvSuggestion_CellPainting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellPaintingEventArgs) Handles dgvSuggestion.CellPainting

@@ -126,7 +126,7 @@ Public Class UcComputerFile
             cmbType.DisplayMember = dt.Columns("TYPENAME").ToString
             cmbType.ValueMember = dt.Columns("TYPEID").ToString
             ' The list starts on the row whose TYPEID is "0".
-            cmbType.SelectedValue = "0"
+            SelectValue(cmbType, "0")
 
         Catch ex As Exception
             ' The code "06.<formId>.1.1" shows the failing loader. The four loaders use 1 to 4 in
@@ -149,7 +149,7 @@ Public Class UcComputerFile
             cmbLanguage.DisplayMember = dt.Columns("NAME").ToString
             cmbLanguage.ValueMember = dt.Columns("LANGCODE").ToString
             ' The default language is the row with LANGCODE "tha".
-            cmbLanguage.SelectedValue = "tha"
+            SelectValue(cmbLanguage, "tha")
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 2, 1) + vbCrLf + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
@@ -169,7 +169,7 @@ Public Class UcComputerFile
             cmbPriority.DisplayMember = dt.Columns("PRIONAME").ToString
             cmbPriority.ValueMember = dt.Columns("PRIOID").ToString
             ' The default priority comes from objClass.GetPrioID.
-            cmbPriority.SelectedValue = objClass.GetPrioID
+            SelectValue(cmbPriority, objClass.GetPrioID)
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 3, 1) + vbCrLf + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
@@ -191,7 +191,7 @@ Public Class UcComputerFile
             cmbPublisher.ValueMember = dt.Columns("VDID").ToString
             ' After every reload, including the reload after adding a publisher, the selection
             ' goes back to VDID "0".
-            cmbPublisher.SelectedValue = "0"
+            SelectValue(cmbPublisher, "0")
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 4, 1) + vbCrLf + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try

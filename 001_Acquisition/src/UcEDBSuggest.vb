@@ -57,7 +57,7 @@ Public Class UcEDBSuggest
                 ' ToString throws here; the catch below reports it.
                 cmbVendor.DisplayMember = dbData.Columns("VDNAME").ToString
                 cmbVendor.ValueMember = dbData.Columns("VDID").ToString
-                cmbVendor.SelectedValue = "0"
+                SelectValue(cmbVendor, "0")
             End If
 
         Catch ex As Exception

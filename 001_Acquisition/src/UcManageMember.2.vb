@@ -74,7 +74,7 @@ Partial Public Class UcManageMember
                 cmbSearchBudget.DataSource = BudgetSearch
                 cmbSearchBudget.DisplayMember = BudgetSearch.Columns("UNITNAME").ToString
                 cmbSearchBudget.ValueMember = BudgetSearch.Columns("UPID").ToString
-                cmbSearchBudget.SelectedValue = "9999"
+                SelectValue(cmbSearchBudget, "9999")
             Else
                 drNew = BudgetSearch.NewRow
                 drNew("UPID") = "9999"
@@ -83,7 +83,7 @@ Partial Public Class UcManageMember
                 cmbSearchBudget.DataSource = BudgetSearch
                 cmbSearchBudget.DisplayMember = BudgetSearch.Columns("UNITNAME").ToString
                 cmbSearchBudget.ValueMember = BudgetSearch.Columns("UPID").ToString
-                cmbSearchBudget.SelectedValue = "9999"
+                SelectValue(cmbSearchBudget, "9999")
             End If
         Catch ex As Exception
             ' The third number gives the loader that failed: 1 budget, 2 patron, 3 vendor, 4
@@ -109,7 +109,7 @@ Partial Public Class UcManageMember
                 cmbPatron.DataSource = PatronSearch
                 cmbPatron.DisplayMember = PatronSearch.Columns("USERSUGGEST").ToString
                 cmbPatron.ValueMember = PatronSearch.Columns("PATRONID").ToString
-                cmbPatron.SelectedValue = "9999"
+                SelectValue(cmbPatron, "9999")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 2, 1) & "" & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -144,7 +144,7 @@ Partial Public Class UcManageMember
                 cmbFreq.DataSource = dt
                 cmbFreq.DisplayMember = dt.Columns("freqdesc").ToString
                 cmbFreq.ValueMember = dt.Columns("freqid").ToString
-                cmbFreq.SelectedValue = "x"
+                SelectValue(cmbFreq, "x")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 4, 1) & "" & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -171,7 +171,7 @@ Partial Public Class UcManageMember
                 cmblocation.DisplayMember = dt.Columns("LOCATIONNAME").ToString
                 cmblocation.ValueMember = dt.Columns("LOCATIONID").ToString
                 ' Defaults to the signed-in officer's location rather than to "all".
-                cmblocation.SelectedValue = objClass.GetOfficerLocation(BelsaVik.Member.Users.UserID)
+                SelectValue(cmblocation, objClass.GetOfficerLocation(BelsaVik.Member.Users.UserID))
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 5, 1) & "" & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -193,7 +193,7 @@ Partial Public Class UcManageMember
                 cmbMLocation.DataSource = dt
                 cmbMLocation.DisplayMember = dt.Columns("LOCATIONNAME").ToString
                 cmbMLocation.ValueMember = dt.Columns("LOCATIONID").ToString
-                cmbMLocation.SelectedValue = objClass.GetOfficerLocation(BelsaVik.Member.Users.UserID)
+                SelectValue(cmbMLocation, objClass.GetOfficerLocation(BelsaVik.Member.Users.UserID))
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 6, 1) & "" & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -214,7 +214,7 @@ Partial Public Class UcManageMember
                 cmbLanguage.ValueMember = dt.Columns("LANGCODE").ToString
                 ' The language combo defaults to the "tha" code. That works only if the language
                 ' table holds a row with that LANGCODE.
-                cmbLanguage.SelectedValue = "tha"
+                SelectValue(cmbLanguage, "tha")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 7, 1) & "" & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

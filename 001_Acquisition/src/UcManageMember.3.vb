@@ -23,7 +23,7 @@ Partial Public Class UcManageMember
             cmbPriority.DataSource = sqlDt
             cmbPriority.DisplayMember = sqlDt.Columns("PRIONAME").ToString
             cmbPriority.ValueMember = sqlDt.Columns("PRIOID").ToString
-            cmbPriority.SelectedValue = objClass.GetPrioID
+            SelectValue(cmbPriority, objClass.GetPrioID)
 
 
         Catch ex As Exception
@@ -48,7 +48,7 @@ Partial Public Class UcManageMember
             cmbPublisher.DisplayMember = sqlDt.Columns("VDNAME").ToString
             cmbPublisher.ValueMember = sqlDt.Columns("VDID").ToString
             ' "0" preselects the entry whose VDID is "0", if the list has one.
-            cmbPublisher.SelectedValue = "0"
+            SelectValue(cmbPublisher, "0")
 
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 10, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -271,13 +271,13 @@ Partial Public Class UcManageMember
             For Each dr As DataRow In sqlDt.Rows
                 Dim vdid As String = getRegisVdid(ACQBIBID, ACQITEMID)
                 If vdid <> "" Then
-                    cmbVendor.SelectedValue = vdid
+                    SelectValue(cmbVendor, vdid)
                 Else
                     cmbVendor.SelectedIndex = 0
                 End If
 
-                cmbMLocation.SelectedValue = dr.Item("locationid").ToString
-                cmbMatType.SelectedValue = dr.Item("mattypeid").ToString() 'ประเภทสิ่งพิมพ์
+                SelectValue(cmbMLocation, dr.Item("locationid").ToString)
+                SelectValue(cmbMatType, dr.Item("mattypeid").ToString()) 'ประเภทสิ่งพิมพ์
 
                 'TAB รายละเอียด
                 txtTitle.Text = dr.Item("title").ToString
@@ -289,12 +289,12 @@ Partial Public Class UcManageMember
                 If IsDBNull(dr.Item("vdid").ToString) OrElse dr.Item("vdid") = "0" Then
                     cmbVendor.SelectedIndex = 0
                 Else
-                    cmbVendor.SelectedValue = dr.Item("vdid").ToString
+                    SelectValue(cmbVendor, dr.Item("vdid").ToString)
                 End If
-                cmbFreq.SelectedValue = dr.Item("freqid").ToString
-                cmbPublisher.SelectedValue = dr.Item("publisherid").ToString
-                cmbLanguage.SelectedValue = dr.Item("langcode").ToString
-                cmbPriority.SelectedValue = dr.Item("PRIOID").ToString
+                SelectValue(cmbFreq, dr.Item("freqid").ToString)
+                SelectValue(cmbPublisher, dr.Item("publisherid").ToString)
+                SelectValue(cmbLanguage, dr.Item("langcode").ToString)
+                SelectValue(cmbPriority, dr.Item("PRIOID").ToString)
                 If IsDBNull(dr.Item("price")) Then
                     txtPrice.Text = "0.00"
                 Else

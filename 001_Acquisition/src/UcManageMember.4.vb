@@ -187,7 +187,7 @@ Partial Public Class UcManageMember
     Private Sub tsbUndoSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbUndoSave.Click
         ' This resets only the location, member number and receipt number; the vendor and ticked
         ' rows stay as they are.
-        cmbMLocation.SelectedValue = BelsaVik.Library.LibConfig.LocationID
+        SelectValue(cmbMLocation, BelsaVik.Library.LibConfig.LocationID)
         txtMemberNo.Text = ""
         txtInvoiceNo.Text = ""
     End Sub

@@ -78,7 +78,7 @@ Partial Public Class UcManageRegister
                 ' return Nothing, and the resulting exception ends in the catch below.
                 cmbPatron.DisplayMember = dt.Columns("USERSUGGEST").ToString
                 cmbPatron.ValueMember = dt.Columns("PATRONID").ToString
-                cmbPatron.SelectedValue = "9999"
+                SelectValue(cmbPatron, "9999")
             Else
                 Dim dr As DataRow = dt.NewRow
                 dr("PATRONID") = "9999"
@@ -87,7 +87,7 @@ Partial Public Class UcManageRegister
                 cmbPatron.DataSource = dt
                 cmbPatron.DisplayMember = dt.Columns("USERSUGGEST").ToString
                 cmbPatron.ValueMember = dt.Columns("PATRONID").ToString
-                cmbPatron.SelectedValue = "9999"
+                SelectValue(cmbPatron, "9999")
             End If
         Catch ex As Exception
             ' The third part of the code is unique to each loader or query (1 to 11 in this
@@ -117,7 +117,7 @@ Partial Public Class UcManageRegister
                 cmbCycle.DataSource = _dt
                 cmbCycle.DisplayMember = _dt.Columns("CYCDESC").ToString
                 cmbCycle.ValueMember = _dt.Columns("CYCID").ToString
-                cmbCycle.SelectedValue = "9999"
+                SelectValue(cmbCycle, "9999")
             Else
                 Dim row As DataRow = _dt.NewRow
                 row("CYCID") = "9999"
@@ -126,7 +126,7 @@ Partial Public Class UcManageRegister
                 cmbCycle.DataSource = _dt
                 cmbCycle.DisplayMember = _dt.Columns("CYCDESC").ToString
                 cmbCycle.ValueMember = _dt.Columns("CYCID").ToString
-                cmbCycle.SelectedValue = "9999"
+                SelectValue(cmbCycle, "9999")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 2, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -149,7 +149,7 @@ Partial Public Class UcManageRegister
                 cmbSearchBudget.DataSource = dt
                 cmbSearchBudget.DisplayMember = dt.Columns("UNITNAME").ToString
                 cmbSearchBudget.ValueMember = dt.Columns("UPID").ToString
-                cmbSearchBudget.SelectedValue = "9999"
+                SelectValue(cmbSearchBudget, "9999")
             Else
                 Dim dr As DataRow = dt.NewRow
                 dr("UPID") = "9999"
@@ -158,7 +158,7 @@ Partial Public Class UcManageRegister
                 cmbSearchBudget.DataSource = dt
                 cmbSearchBudget.DisplayMember = dt.Columns("UNITNAME").ToString
                 cmbSearchBudget.ValueMember = dt.Columns("UPID").ToString
-                cmbSearchBudget.SelectedValue = "9999"
+                SelectValue(cmbSearchBudget, "9999")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 3, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -179,7 +179,7 @@ Partial Public Class UcManageRegister
                 cmbFreq.DataSource = dt
                 cmbFreq.DisplayMember = dt.Columns("freqdesc").ToString
                 cmbFreq.ValueMember = dt.Columns("freqid").ToString
-                cmbFreq.SelectedValue = "x"
+                SelectValue(cmbFreq, "x")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 4, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -205,7 +205,7 @@ Partial Public Class UcManageRegister
                 cmblocation.ValueMember = _dt.Columns("LOCATIONID").ToString
                 ' The all-entry row is added but not preselected. The list starts on the officer's
                 ' own location from GetOfficerLocation.
-                cmblocation.SelectedValue = objClass.GetOfficerLocation(BelsaVik.Member.Users.UserID)
+                SelectValue(cmblocation, objClass.GetOfficerLocation(BelsaVik.Member.Users.UserID))
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 5, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -224,7 +224,7 @@ Partial Public Class UcManageRegister
                 cmbLanguage.DataSource = _dt
                 cmbLanguage.DisplayMember = _dt.Columns("NAME").ToString
                 cmbLanguage.ValueMember = _dt.Columns("LANGCODE").ToString
-                cmbLanguage.SelectedValue = "tha"
+                SelectValue(cmbLanguage, "tha")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 6, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -260,7 +260,7 @@ Partial Public Class UcManageRegister
                 cmbPriority.DataSource = _dt
                 cmbPriority.DisplayMember = _dt.Columns("PRIONAME").ToString
                 cmbPriority.ValueMember = _dt.Columns("PRIOID").ToString
-                cmbPriority.SelectedValue = objClass.GetPrioID()
+                SelectValue(cmbPriority, objClass.GetPrioID())
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 8, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -279,7 +279,7 @@ Partial Public Class UcManageRegister
                 cmbPublisher.DataSource = _dt
                 cmbPublisher.DisplayMember = _dt.Columns("VDNAME").ToString
                 cmbPublisher.ValueMember = _dt.Columns("VDID").ToString
-                cmbPublisher.SelectedValue = "0"
+                SelectValue(cmbPublisher, "0")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 9, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -451,8 +451,8 @@ Partial Public Class UcManageRegister
         For Each row As DataRow In SGDT.Select("acqbibid = " & ACQBIBID)
             txtTitle.Text = Cell(row, "title") : txtISSN.Text = Cell(row, "isbn", "issn")
             txtYear.Text = Cell(row, "year") : txtPrice.Text = Cell(row, "price") : txtNetprice.Text = Cell(row, "netprice")
-            cmbPublisher.SelectedValue = Cell(row, "publisherid") : cmbLanguage.SelectedValue = Cell(row, "langcode")
-            cmbPriority.SelectedValue = Cell(row, "prioid") : cmbFreq.SelectedValue = Cell(row, "freqid")
+            SelectValue(cmbPublisher, Cell(row, "publisherid")) : SelectValue(cmbLanguage, Cell(row, "langcode"))
+            SelectValue(cmbPriority, Cell(row, "prioid")) : SelectValue(cmbFreq, Cell(row, "freqid"))
             txtApprover.Text = Cell(row, "usersuggest") : txtRepeat.Text = Cell(row, "repeatnote")
             txtBName.Text = Cell(row, "unitname") : txtBCode.Text = Cell(row, "unitcode")
             txtBBalance.Text = Cell(row, "balance") : txtBBalanceTemp.Text = Cell(row, "balancetemp")

@@ -124,7 +124,7 @@ Public Class UcMap
             cmbType.DataSource = dt
             cmbType.DisplayMember = dt.Columns("TYPENAME").ToString
             cmbType.ValueMember = dt.Columns("TYPEID").ToString
-            cmbType.SelectedValue = "0"
+            SelectValue(cmbType, "0")
         Catch ex As Exception
             ' The error code reads "06.<formId>.<loader>.1". The loader number is 1 for media
             ' type, 2 for language, 3 for priority and 4 for publisher.
@@ -145,7 +145,7 @@ Public Class UcMap
             cmbLanguage.DataSource = dt
             cmbLanguage.DisplayMember = dt.Columns("NAME").ToString
             cmbLanguage.ValueMember = dt.Columns("LANGCODE").ToString
-            cmbLanguage.SelectedValue = "tha"
+            SelectValue(cmbLanguage, "tha")
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 2, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
@@ -166,7 +166,7 @@ Public Class UcMap
             cmbPriority.DisplayMember = dt.Columns("PRIONAME").ToString
             cmbPriority.ValueMember = dt.Columns("PRIOID").ToString
             ' The default priority comes from objClass rather than a fixed value.
-            cmbPriority.SelectedValue = objClass.GetPrioID
+            SelectValue(cmbPriority, objClass.GetPrioID)
 
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 3, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -191,7 +191,7 @@ Public Class UcMap
                 cmbPublisher.DataSource = dt
                 cmbPublisher.DisplayMember = dt.Columns("VDNAME").ToString
                 cmbPublisher.ValueMember = dt.Columns("VDID").ToString
-                cmbPublisher.SelectedValue = "0"
+                SelectValue(cmbPublisher, "0")
 
             End If
         Catch ex As Exception

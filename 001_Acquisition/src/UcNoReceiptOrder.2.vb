@@ -213,7 +213,7 @@ Partial Public Class UcNoReceiptOrder
     ''' </summary>
     Private Sub InitLoad()
         BindAll(cmbLocation, Rows(objPolicy.Location()), "LOCATIONID", "LOCATIONNAME", MessageLanguage.getMessage(Me.GetType(), "[ทั้งหมด]"))
-        cmbLocation.SelectedValue = objClass.GetOfficerLocation(Member.Users.UserID)
+        SelectValue(cmbLocation, objClass.GetOfficerLocation(Member.Users.UserID))
         Query_Vendor()
         Query_Order("")
         Query_BRCash()
@@ -238,7 +238,7 @@ Partial Public Class UcNoReceiptOrder
         cmb.DataSource = dt
         cmb.DisplayMember = displayMember
         cmb.ValueMember = valueMember
-        cmb.SelectedValue = "0"
+        SelectValue(cmb, "0")
     End Sub
 
     ''' <summary>

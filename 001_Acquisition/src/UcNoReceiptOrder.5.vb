@@ -410,8 +410,8 @@ Partial Public Class UcNoReceiptOrder
     ''' A vendor change resets both cash filters to "0" before the items are reloaded.
     ''' </summary>
     Private Sub cmbVendor_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbVendor.SelectionChangeCommitted
-        cmbCRT.SelectedValue = "0"
-        cmbBRC.SelectedValue = "0"
+        SelectValue(cmbCRT, "0")
+        SelectValue(cmbBRC, "0")
         Query_AcqItem("vd", cmbVendor.SelectedValue.ToString, TabNo)
         ' "0" in the vendor list is passed on as an empty string.
         If cmbVendor.SelectedValue.ToString = "0" Then
@@ -426,8 +426,8 @@ Partial Public Class UcNoReceiptOrder
     ''' </summary>
     Private Sub cmbPO_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPO.SelectionChangeCommitted
         BRCFLAG = False
-        cmbCRT.SelectedValue = "0"
-        cmbBRC.SelectedValue = "0"
+        SelectValue(cmbCRT, "0")
+        SelectValue(cmbBRC, "0")
         Query_AcqItem("po", cmbPO.SelectedValue.ToString, TabNo)
     End Sub
 
@@ -486,10 +486,10 @@ Partial Public Class UcNoReceiptOrder
                     Query_Order("")
                     Query_BRCash()
                     Query_CRTCash()
-                    cmbVendor.SelectedValue = "0"
-                    cmbPO.SelectedValue = "0"
-                    cmbBRC.SelectedValue = "0"
-                    cmbCRT.SelectedValue = "0"
+                    SelectValue(cmbVendor, "0")
+                    SelectValue(cmbPO, "0")
+                    SelectValue(cmbBRC, "0")
+                    SelectValue(cmbCRT, "0")
                     Query_AcqItem("clear", cmbVendor.SelectedValue.ToString, TabNo)
                     txtINVCode.Text = ""
                     txtPath.Text = ""

@@ -29,10 +29,10 @@ Partial Public Class UcNoReceiptOrder
                 Query_BRCash()
                 Query_CRTCash()
                 ' Filters go back to "0" before the list is reloaded in "clear" mode.
-                cmbVendor.SelectedValue = "0"
-                cmbPO.SelectedValue = "0"
-                cmbBRC.SelectedValue = "0"
-                cmbCRT.SelectedValue = "0"
+                SelectValue(cmbVendor, "0")
+                SelectValue(cmbPO, "0")
+                SelectValue(cmbBRC, "0")
+                SelectValue(cmbCRT, "0")
                 Query_AcqItem("clear", cmbVendor.SelectedValue.ToString, TabNo)
                 txtINVCode.Text = ""
                 txtPath.Text = ""
@@ -154,10 +154,10 @@ Partial Public Class UcNoReceiptOrder
                 Query_Order("")
                 Query_BRCash()
                 Query_CRTCash()
-                cmbVendor.SelectedValue = "0"
-                cmbPO.SelectedValue = "0"
-                cmbBRC.SelectedValue = "0"
-                cmbCRT.SelectedValue = "0"
+                SelectValue(cmbVendor, "0")
+                SelectValue(cmbPO, "0")
+                SelectValue(cmbBRC, "0")
+                SelectValue(cmbCRT, "0")
                 Query_AcqItem("clear", cmbVendor.SelectedValue.ToString, TabNo)
                 txtINVCode.Text = ""
                 txtPath.Text = ""
@@ -250,23 +250,23 @@ Partial Public Class UcNoReceiptOrder
         ' BRCFLAG records that the list came from the CRT filter rather than BRC. Choosing one
         ' filter resets the others to "0".
         BRCFLAG = False
-        cmbVendor.SelectedValue = "0"
-        cmbPO.SelectedValue = "0"
-        cmbBRC.SelectedValue = "0"
+        SelectValue(cmbVendor, "0")
+        SelectValue(cmbPO, "0")
+        SelectValue(cmbBRC, "0")
         Query_AcqItem("crt", cmbCRT.SelectedValue.ToString, TabNo)
     End Sub
     Private Sub cmbBRC_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbBRC.SelectionChangeCommitted
         BRCFLAG = True
-        cmbVendor.SelectedValue = "0"
-        cmbPO.SelectedValue = "0"
-        cmbCRT.SelectedValue = "0"
+        SelectValue(cmbVendor, "0")
+        SelectValue(cmbPO, "0")
+        SelectValue(cmbCRT, "0")
         Query_AcqItem("brc", cmbBRC.SelectedValue.ToString, TabNo)
     End Sub
     Private Sub cmbLocation_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbLocation.SelectionChangeCommitted
-        cmbVendor.SelectedValue = "0"
-        cmbPO.SelectedValue = "0"
-        cmbBRC.SelectedValue = "0"
-        cmbCRT.SelectedValue = "0"
+        SelectValue(cmbVendor, "0")
+        SelectValue(cmbPO, "0")
+        SelectValue(cmbBRC, "0")
+        SelectValue(cmbCRT, "0")
         ' Rows from the old location are removed before the filter lists are reloaded.
         DgvReceipt.Rows.Clear()
         Query_Vendor()

@@ -128,7 +128,7 @@ Partial Public Class UcNoSuggestion
                 cmbPatron.ValueMember = dt.Columns("SUGGESTUSERID").ToString
                 ' SelectedValue is set only after ValueMember, because a ListControl refuses
                 ' SelectedValue while ValueMember is empty.
-                cmbPatron.SelectedValue = "9999"
+                SelectValue(cmbPatron, "9999")
             Else
                 nr = dt.NewRow()
                 nr("SUGGESTUSERID") = "9999"
@@ -139,7 +139,7 @@ Partial Public Class UcNoSuggestion
                 cmbPatron.DataSource = dt
                 cmbPatron.DisplayMember = dt.Columns("USERSUGGEST").ToString
                 cmbPatron.ValueMember = dt.Columns("SUGGESTUSERID").ToString
-                cmbPatron.SelectedValue = "9999"
+                SelectValue(cmbPatron, "9999")
             End If
         Catch ex As Exception
             ' The error code has the form "06.<formID>.1.1", followed by the exception text on a
@@ -166,7 +166,7 @@ Partial Public Class UcNoSuggestion
                 cmbCycle.DataSource = dataTable
                 cmbCycle.DisplayMember = dataTable.Columns("CYCDESC").ToString()
                 cmbCycle.ValueMember = dataTable.Columns("CYCID").ToString()
-                cmbCycle.SelectedValue = "9999"
+                SelectValue(cmbCycle, "9999")
             Else
                 Dim dr As DataRow = dataTable.NewRow
                 dr("CYCID") = "9999"
@@ -175,7 +175,7 @@ Partial Public Class UcNoSuggestion
                 cmbCycle.DataSource = dataTable
                 cmbCycle.DisplayMember = dataTable.Columns("CYCDESC").ToString()
                 cmbCycle.ValueMember = dataTable.Columns("CYCID").ToString()
-                cmbCycle.SelectedValue = "9999"
+                SelectValue(cmbCycle, "9999")
             End If
         Catch ex As Exception
             ' The code shown is "06", then formID, then a per-loader number, then 1. The loader
@@ -220,7 +220,7 @@ Partial Public Class UcNoSuggestion
                 cmbSearchBudget.DataSource = dataTable
                 cmbSearchBudget.DisplayMember = dataTable.Columns("UNITNAME").ToString()
                 cmbSearchBudget.ValueMember = dataTable.Columns("UPID").ToString()
-                cmbSearchBudget.SelectedValue = "9999"
+                SelectValue(cmbSearchBudget, "9999")
             Else
                 Dim dr As DataRow = dataTable.NewRow
                 dr("UPID") = "9999"
@@ -229,7 +229,7 @@ Partial Public Class UcNoSuggestion
                 cmbSearchBudget.DataSource = dataTable
                 cmbSearchBudget.DisplayMember = dataTable.Columns("UNITNAME").ToString()
                 cmbSearchBudget.ValueMember = dataTable.Columns("UPID").ToString()
-                cmbSearchBudget.SelectedValue = "9999"
+                SelectValue(cmbSearchBudget, "9999")
             End If
         Catch ex As Exception
             Dim sMessage As String = String.Format("{0}.{1}.{2}.{3}", "06", formID, 3, 1)
@@ -254,7 +254,7 @@ Partial Public Class UcNoSuggestion
                 cmblocation.DataSource = dataTable
                 cmblocation.DisplayMember = dataTable.Columns("LOCATIONNAME").ToString()
                 cmblocation.ValueMember = dataTable.Columns("LOCATIONID").ToString()
-                cmblocation.SelectedValue = "9999"
+                SelectValue(cmblocation, "9999")
             End If
         Catch ex As Exception
             Dim sMessage As String = String.Format("{0}.{1}.{2}.{3}", "06", formID, 4, 1)
@@ -295,7 +295,7 @@ Partial Public Class UcNoSuggestion
                 cmbSearchPriority.DataSource = dataTable
                 cmbSearchPriority.DisplayMember = dataTable.Columns("PRIONAME").ToString()
                 cmbSearchPriority.ValueMember = dataTable.Columns("PRIOID").ToString()
-                cmbSearchPriority.SelectedValue = "9999"
+                SelectValue(cmbSearchPriority, "9999")
             End If
         Catch ex As Exception
             Dim sMessage As String = String.Format("{0}.{1}.{2}.{3}", "06", formID, 6, 1)

@@ -146,7 +146,7 @@ Partial Public Class UcNoSuggestion
             ' An empty result leaves all detail and budget fields as they were.
             If dt.Rows.Count > 0 Then
                 For i As Integer = 0 To dt.Rows.Count - 1
-                    cmbMatType.SelectedValue = dt.Rows(i)("MATTYPEID").ToString
+                    SelectValue(cmbMatType, dt.Rows(i)("MATTYPEID").ToString)
                     txtApprover.Text = objClass.GetUserNameByUserID(dt.Rows(i)("SUGGESTUSERID").ToString)
                     BudgetID = dt.Rows(i)("upid").ToString
                     txtSuggestDate.Text = objClass.ConvertLongDate(dt.Rows(i)("SGDATE").ToString)
@@ -167,12 +167,12 @@ Partial Public Class UcNoSuggestion
                                         .txtUnit.Text = dt.Rows(i)("UNIT").ToString
                                         .txtYear.Text = dt.Rows(i)("sgYEAR").ToString
                                         If dt.Rows(i)("SGPUBLISHER").ToString = "" Then
-                                            .cmbPublisher.SelectedValue = "9999"
+                                            SelectValue(.cmbPublisher, "9999")
                                         Else
-                                            .cmbPublisher.SelectedValue = dt.Rows(i)("SGPUBLISHER").ToString
+                                            SelectValue(.cmbPublisher, dt.Rows(i)("SGPUBLISHER").ToString)
                                         End If
-                                        .cmbLanguage.SelectedValue = dt.Rows(i)("langcode").ToString
-                                        .cmbPriority.SelectedValue = dt.Rows(i)("PRIOID").ToString
+                                        SelectValue(.cmbLanguage, dt.Rows(i)("langcode").ToString)
+                                        SelectValue(.cmbPriority, dt.Rows(i)("PRIOID").ToString)
                                         .txtQuantity.Text = dt.Rows(i)("sgquantity").ToString
                                         .txtReason.Text = dt.Rows(i)("sgREASON").ToString
                                         If Not IsDBNull(dt.Rows(i)("SGPRICE")) Then
@@ -215,12 +215,12 @@ Partial Public Class UcNoSuggestion
                                         .txtUnit.Text = dt.Rows(i)("UNIT").ToString
                                         .txtYear.Text = dt.Rows(i)("sgYEAR").ToString
                                         If dt.Rows(i)("SGPUBLISHER").ToString = "" Then
-                                            .cmbPublisher.SelectedValue = "9999"
+                                            SelectValue(.cmbPublisher, "9999")
                                         Else
-                                            .cmbPublisher.SelectedValue = dt.Rows(i)("PUBLISHERID").ToString
+                                            SelectValue(.cmbPublisher, dt.Rows(i)("PUBLISHERID").ToString)
                                         End If
-                                        .cmbLanguage.SelectedValue = dt.Rows(i)("langcode").ToString
-                                        .cmbPriority.SelectedValue = dt.Rows(i)("PRIOID").ToString
+                                        SelectValue(.cmbLanguage, dt.Rows(i)("langcode").ToString)
+                                        SelectValue(.cmbPriority, dt.Rows(i)("PRIOID").ToString)
                                         .txtQuantity.Text = dt.Rows(i)("sgquantity").ToString
                                         .txtReason.Text = dt.Rows(i)("sgREASON").ToString
                                         If Not IsDBNull(dt.Rows(i)("SGPRICE")) Then
@@ -230,7 +230,7 @@ Partial Public Class UcNoSuggestion
                                             .txtNetprice.Text = CDbl(dt.Rows(i)("SGNETPRICE").ToString).ToString("#,##0.00")
                                         End If
                                         .txtSystem.Text = dt.Rows(i)("systemrequire").ToString
-                                        .cmbType.SelectedValue = dt.Rows(i)("mediatype").ToString
+                                        SelectValue(.cmbType, dt.Rows(i)("mediatype").ToString)
                                     End With
                                 End If
                             Next
@@ -264,12 +264,12 @@ Partial Public Class UcNoSuggestion
                                         .txtUnit.Text = dt.Rows(i)("UNIT").ToString
                                         .txtYear.Text = dt.Rows(i)("YEAR").ToString
                                         If dt.Rows(i)("PUBLISHERID").ToString = "" Then
-                                            .cmbPublisher.SelectedValue = "9999"
+                                            SelectValue(.cmbPublisher, "9999")
                                         Else
-                                            .cmbPublisher.SelectedValue = dt.Rows(i)("PUBLISHERID").ToString
+                                            SelectValue(.cmbPublisher, dt.Rows(i)("PUBLISHERID").ToString)
                                         End If
-                                        .cmbLanguage.SelectedValue = dt.Rows(i)("langcode").ToString
-                                        .cmbPriority.SelectedValue = dt.Rows(i)("PRIOID").ToString
+                                        SelectValue(.cmbLanguage, dt.Rows(i)("langcode").ToString)
+                                        SelectValue(.cmbPriority, dt.Rows(i)("PRIOID").ToString)
                                         .txtQuantity.Text = dt.Rows(i)("quantity").ToString
                                         .txtReason.Text = dt.Rows(i)("REASON").ToString
                                         If Not IsDBNull(dt.Rows(i)("SGPRICE")) Then
@@ -279,7 +279,7 @@ Partial Public Class UcNoSuggestion
                                             .txtNetprice.Text = CDbl(dt.Rows(i)("SGNETPRICE").ToString).ToString("#,##0.00")
                                         End If
                                         .txtSystem.Text = dt.Rows(i)("systemrequire").ToString
-                                        .cmbType.SelectedValue = dt.Rows(i)("mediatype").ToString
+                                        SelectValue(.cmbType, dt.Rows(i)("mediatype").ToString)
                                     End With
                                 End If
                             Next

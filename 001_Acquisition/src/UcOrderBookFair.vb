@@ -47,7 +47,7 @@ Public Class UcOrderBookFair
                 cmbBookshop.DataSource = dtBookshop
                 cmbBookshop.DisplayMember = dtBookshop.Columns("VDNAME").ToString
                 cmbBookshop.ValueMember = dtBookshop.Columns("vdid").ToString
-                cmbBookshop.SelectedValue = "9999"
+                SelectValue(cmbBookshop, "9999")
             Else
                 row = dtBookshop.NewRow()
                 row("vdid") = "9999"
@@ -56,7 +56,7 @@ Public Class UcOrderBookFair
                 cmbBookshop.DataSource = dtBookshop
                 cmbBookshop.DisplayMember = dtBookshop.Columns("VDNAME").ToString
                 cmbBookshop.ValueMember = dtBookshop.Columns("vdid").ToString
-                cmbBookshop.SelectedValue = "9999"
+                SelectValue(cmbBookshop, "9999")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 1, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -76,7 +76,7 @@ Public Class UcOrderBookFair
                 cmblocation.DataSource = dtLocation
                 cmblocation.DisplayMember = dtLocation.Columns("LOCATIONNAME").ToString
                 cmblocation.ValueMember = dtLocation.Columns("LOCATIONID").ToString
-                cmblocation.SelectedValue = objClass.GetOfficerLocation(BelsaVik.Member.Users.UserID)
+                SelectValue(cmblocation, objClass.GetOfficerLocation(BelsaVik.Member.Users.UserID))
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 2, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)

@@ -86,7 +86,7 @@ Public Class UcPOCreateDoc
                 Me.cmbPubSearch.DataSource = dt
                 Me.cmbPubSearch.DisplayMember = dt.Columns("VDNAME").ToString()
                 Me.cmbPubSearch.ValueMember = dt.Columns("vdid").ToString()
-                Me.cmbPubSearch.SelectedValue = "9999"
+                SelectValue(Me.cmbPubSearch, "9999")
 
 
             Else
@@ -100,7 +100,7 @@ Public Class UcPOCreateDoc
                 Me.cmbPubSearch.DataSource = dt
                 Me.cmbPubSearch.DisplayMember = dt.Columns("VDNAME").ToString()
                 Me.cmbPubSearch.ValueMember = dt.Columns("vdid").ToString()
-                Me.cmbPubSearch.SelectedValue = "9999"
+                SelectValue(Me.cmbPubSearch, "9999")
 
             End If
 
@@ -132,7 +132,7 @@ Public Class UcPOCreateDoc
                 cmblocation.DataSource = dt
                 cmblocation.DisplayMember = dt.Columns("LOCATIONNAME").ToString()
                 cmblocation.ValueMember = dt.Columns("LOCATIONID").ToString()
-                cmblocation.SelectedValue = objClass.GetOfficerLocation(Member.Users.UserID)
+                SelectValue(cmblocation, objClass.GetOfficerLocation(Member.Users.UserID))
             End If
 
         Catch ex As Exception
@@ -550,8 +550,8 @@ Public Class UcPOCreateDoc
     ''' Only the filters are reset. The list is not reloaded until the next search.
     ''' </summary>
     Private Sub btnClearSearch_Click(sender As Object, e As EventArgs) Handles btnClearSearch.Click
-        cmblocation.SelectedValue = "9999"
-        cmbPubSearch.SelectedValue = "9999"
+        SelectValue(cmblocation, "9999")
+        SelectValue(cmbPubSearch, "9999")
     End Sub
     ''' <summary>
     ''' Changing the page size queries again and goes back to the first page.

@@ -92,7 +92,7 @@ Partial Public Class UcQuotationResource
                 cmbSearchBudget.DataSource = dtBudget
                 cmbSearchBudget.DisplayMember = dtBudget.Columns("UNITNAME").ToString
                 cmbSearchBudget.ValueMember = dtBudget.Columns("UPID").ToString
-                cmbSearchBudget.SelectedValue = "9999"
+                SelectValue(cmbSearchBudget, "9999")
             Else
                 Dim dr As DataRow = dtBudget.NewRow()
                 dr("UPID") = "9999"
@@ -101,7 +101,7 @@ Partial Public Class UcQuotationResource
                 cmbSearchBudget.DataSource = dtBudget
                 cmbSearchBudget.DisplayMember = dtBudget.Columns("UNITNAME").ToString
                 cmbSearchBudget.ValueMember = dtBudget.Columns("UPID").ToString
-                cmbSearchBudget.SelectedValue = "9999"
+                SelectValue(cmbSearchBudget, "9999")
             End If
         Catch ex As Exception
             ' For example, a failure here shows code "06.<formID>.1.1" above the exception text.

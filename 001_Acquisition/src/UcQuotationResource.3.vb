@@ -32,7 +32,7 @@ Partial Public Class UcQuotationResource
                 cmblocation.ValueMember = dt.Columns("LOCATIONID").ToString
                 ' SelectedValue is set only after DataSource and ValueMember, so the officer's
                 ' location can be matched against the bound LOCATIONID values.
-                cmblocation.SelectedValue = objClass.GetOfficerLocation(Users.UserID)
+                SelectValue(cmblocation, objClass.GetOfficerLocation(Users.UserID))
             End If
         Catch ex As Exception
             ' Each method's error code differs only in its third part (2 location, 3 material

@@ -483,8 +483,8 @@ Partial Public Class UcQuotationResource
 
     Private Sub btnClearSearch_Click(sender As System.Object, e As System.EventArgs) Handles btnClearSearch.Click
         txtSearch.Text = ""
-        cmblocation.SelectedValue = "9999"
-        cmbSearchBudget.SelectedValue = "9999"
+        SelectValue(cmblocation, "9999")
+        SelectValue(cmbSearchBudget, "9999")
         ' Filters and highlighting are reset but nothing is requeried. The grid keeps the last
         ' results until the next search.
         ModeSearch = False

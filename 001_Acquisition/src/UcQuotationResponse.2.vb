@@ -61,7 +61,7 @@ Partial Public Class UcQuotationResponse
                 cmblocation.ValueMember = dt.Columns("LOCATIONID").ToString
                 ' If the officer's location is not in the list, the bound combo is left with
                 ' nothing selected.
-                cmblocation.SelectedValue = objClass.GetOfficerLocation(Member.Users.UserID)
+                SelectValue(cmblocation, objClass.GetOfficerLocation(Member.Users.UserID))
             End If
 
         Catch ex As Exception
@@ -97,7 +97,7 @@ Partial Public Class UcQuotationResponse
                 cmbSearchVendor.DataSource = dt
                 cmbSearchVendor.DisplayMember = dt.Columns("VDNAME").ToString
                 cmbSearchVendor.ValueMember = dt.Columns("VDID").ToString
-                cmbSearchVendor.SelectedValue = "9999"
+                SelectValue(cmbSearchVendor, "9999")
             Else
                 dr = dt.NewRow
                 dr("VDID") = "9999"
@@ -106,7 +106,7 @@ Partial Public Class UcQuotationResponse
                 cmbSearchVendor.DataSource = dt
                 cmbSearchVendor.DisplayMember = dt.Columns("VDNAME").ToString
                 cmbSearchVendor.ValueMember = dt.Columns("VDID").ToString
-                cmbSearchVendor.SelectedValue = "9999"
+                SelectValue(cmbSearchVendor, "9999")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 2, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

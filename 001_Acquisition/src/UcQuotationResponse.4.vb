@@ -192,8 +192,8 @@ Partial Public Class UcQuotationResponse
 
     Private Sub btnClear_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClear.Click
         txtSearch.Text = ""
-        cmblocation.SelectedValue = "9999"
-        cmbSearchVendor.SelectedValue = "9999"
+        SelectValue(cmblocation, "9999")
+        SelectValue(cmbSearchVendor, "9999")
     End Sub
 
     Private Sub txtSearch_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSearch.KeyDown

@@ -59,7 +59,7 @@ Public Class UcReceiptOther
                 cmbBudget.DataSource = dt
                 cmbBudget.DisplayMember = dt.Columns("UNITNAME").ToString()
                 cmbBudget.ValueMember = dt.Columns("UPID").ToString()
-                cmbBudget.SelectedValue = "9999"
+                SelectValue(cmbBudget, "9999")
             Else
                 ndr = dt.NewRow
                 ndr("UPID") = "9999"
@@ -68,7 +68,7 @@ Public Class UcReceiptOther
                 cmbBudget.DataSource = dt
                 cmbBudget.DisplayMember = dt.Columns("UNITNAME").ToString()
                 cmbBudget.ValueMember = dt.Columns("UPID").ToString()
-                cmbBudget.SelectedValue = "9999"
+                SelectValue(cmbBudget, "9999")
             End If
         Catch ex As Exception
             ' Codes read as "06.formId.method.1", where the method part is 1 here, 2 in

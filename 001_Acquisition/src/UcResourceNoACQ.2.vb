@@ -79,7 +79,7 @@ Partial Public Class UcResourceNoACQ
                 cmbSearchBudget.DataSource = dt
                 cmbSearchBudget.DisplayMember = dt.Columns("UNITNAME").ToString
                 cmbSearchBudget.ValueMember = dt.Columns("UPID").ToString
-                cmbSearchBudget.SelectedValue = "9999"
+                SelectValue(cmbSearchBudget, "9999")
             Else
                 ' The "all" row is added after the budget rows, so it shows last in the list.
                 ' Selecting "9999" makes it the default, so the search starts with no budget
@@ -91,7 +91,7 @@ Partial Public Class UcResourceNoACQ
                 cmbSearchBudget.DataSource = dt
                 cmbSearchBudget.DisplayMember = dt.Columns("UNITNAME").ToString
                 cmbSearchBudget.ValueMember = dt.Columns("UPID").ToString
-                cmbSearchBudget.SelectedValue = "9999"
+                SelectValue(cmbSearchBudget, "9999")
             End If
 
         Catch ex As Exception
@@ -120,7 +120,7 @@ Partial Public Class UcResourceNoACQ
                 cmblocation.ValueMember = dt.Columns("LOCATIONID").ToString
                 ' The default is the officer's own location, not the "all" entry that was just
                 ' added.
-                cmblocation.SelectedValue = objClass.GetOfficerLocation(BelsaVik.Member.Users.UserID)
+                SelectValue(cmblocation, objClass.GetOfficerLocation(BelsaVik.Member.Users.UserID))
             End If
 
         Catch ex As Exception
@@ -154,7 +154,7 @@ Partial Public Class UcResourceNoACQ
             cmbSearchPriority.DataSource = dt
             cmbSearchPriority.DisplayMember = "PRIONAME"
             cmbSearchPriority.ValueMember = "PRIOID"
-            cmbSearchPriority.SelectedValue = "9999"
+            SelectValue(cmbSearchPriority, "9999")
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 4, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
@@ -173,7 +173,7 @@ Partial Public Class UcResourceNoACQ
             cmbNoAcq.DataSource = dt
             cmbNoAcq.DisplayMember = "CAUSETHAI"
             cmbNoAcq.ValueMember = "CAUSEID"
-            cmbNoAcq.SelectedValue = "9999"
+            SelectValue(cmbNoAcq, "9999")
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 5, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
@@ -327,12 +327,12 @@ Partial Public Class UcResourceNoACQ
         ACQBIBID = dgvSuggestion.CurrentRow.Cells("ColACQBIBID").Value.ToString
         Dim rows() As DataRow = SGDT.Select("acqitemid = " & ACQITEMID)
         If rows.Length = 0 Then Exit Sub
-        cmbMatType.SelectedValue = rows(0)("mattypeid").ToString
+        SelectValue(cmbMatType, rows(0)("mattypeid").ToString)
         ShowResource(pnlDetail, rows(0))
         ShowBudget(rows(0), txtBName, txtBCode, txtBAmount, txtBBalance, txtBBalanceTemp)
         txtRepeat.Text = rows(0)("repeatnote").ToString
         txtApprover.Text = rows(0)("usersuggest").ToString
-        cmbNoAcq.SelectedValue = rows(0)("causeid").ToString
+        SelectValue(cmbNoAcq, rows(0)("causeid").ToString)
     End Sub
 
     Private Sub btnRecover_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnRecover.Click

@@ -91,7 +91,7 @@ Partial Public Class UcResourceNoComplete
                 Me.cmbPatron.DataSource = DTP
                 Me.cmbPatron.DisplayMember = DTP.Columns("USERSUGGEST").ToString
                 Me.cmbPatron.ValueMember = DTP.Columns("PATRONID").ToString
-                Me.cmbPatron.SelectedValue = "9999"
+                SelectValue(Me.cmbPatron, "9999")
             Else
                 Dim rowz As DataRow
                 rowz = DTP.NewRow
@@ -101,7 +101,7 @@ Partial Public Class UcResourceNoComplete
                 Me.cmbPatron.DataSource = DTP
                 Me.cmbPatron.DisplayMember = DTP.Columns("USERSUGGEST").ToString
                 Me.cmbPatron.ValueMember = DTP.Columns("PATRONID").ToString
-                Me.cmbPatron.SelectedValue = "9999"
+                SelectValue(Me.cmbPatron, "9999")
             End If
         Catch ex As Exception
             ' The error code is "06.<formID>.<loader>.1". Each loader has its own third part: 1
@@ -145,7 +145,7 @@ Partial Public Class UcResourceNoComplete
                 Me.cmbSearchPriority.DataSource = DTP
                 Me.cmbSearchPriority.DisplayMember = DTP.Columns("PRIONAME").ToString
                 Me.cmbSearchPriority.ValueMember = DTP.Columns("PRIOID").ToString
-                Me.cmbSearchPriority.SelectedValue = "9999"
+                SelectValue(Me.cmbSearchPriority, "9999")
             Else
                 Dim rowp As DataRow
                 rowp = DTP.NewRow
@@ -155,7 +155,7 @@ Partial Public Class UcResourceNoComplete
                 Me.cmbSearchPriority.DataSource = DTP
                 Me.cmbSearchPriority.DisplayMember = DTP.Columns("PRIONAME").ToString
                 Me.cmbSearchPriority.ValueMember = DTP.Columns("PRIOID").ToString
-                Me.cmbSearchPriority.SelectedValue = "9999"
+                SelectValue(Me.cmbSearchPriority, "9999")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 3, 1) + vbNewLine + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -175,7 +175,7 @@ Partial Public Class UcResourceNoComplete
                 Me.cmbSearchBudget.DataSource = DT
                 Me.cmbSearchBudget.DisplayMember = DT.Columns("UNITNAME").ToString
                 Me.cmbSearchBudget.ValueMember = DT.Columns("UPID").ToString
-                Me.cmbSearchBudget.SelectedValue = "9999"
+                SelectValue(Me.cmbSearchBudget, "9999")
             Else
                 Dim rowz As DataRow
                 rowz = DT.NewRow
@@ -185,7 +185,7 @@ Partial Public Class UcResourceNoComplete
                 Me.cmbSearchBudget.DataSource = DT
                 Me.cmbSearchBudget.DisplayMember = DT.Columns("UNITNAME").ToString
                 Me.cmbSearchBudget.ValueMember = DT.Columns("UPID").ToString
-                Me.cmbSearchBudget.SelectedValue = "9999"
+                SelectValue(Me.cmbSearchBudget, "9999")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 4, 1) + vbNewLine + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -211,7 +211,7 @@ Partial Public Class UcResourceNoComplete
                 ' Unlike the other filters, location starts on the signed-in officer's own
                 ' location, not on the "9999" choice. That row is still added so the user can pick
                 ' it.
-                Me.cmblocation.SelectedValue = objClass.GetOfficerLocation(Users.UserID)
+                SelectValue(Me.cmblocation, objClass.GetOfficerLocation(Users.UserID))
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 5, 1) + vbNewLine + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)

@@ -116,13 +116,13 @@ Partial Public Class UcResourceNoComplete
     ''' </summary>
     Private Sub btnClearSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         txtSearch.Text = ""
-        cmblocation.SelectedValue = "9999"
-        cmbSearchBudget.SelectedValue = "9999"
-        cmbStatus.SelectedValue = "9999"
-        cmbPatron.SelectedValue = "9999"
-        cmbCycle.SelectedValue = "9999"
-        cmbStatus.SelectedValue = "9999"
-        cmbSearchPriority.SelectedValue = "9999"
+        SelectValue(cmblocation, "9999")
+        SelectValue(cmbSearchBudget, "9999")
+        SelectValue(cmbStatus, "9999")
+        SelectValue(cmbPatron, "9999")
+        SelectValue(cmbCycle, "9999")
+        SelectValue(cmbStatus, "9999")
+        SelectValue(cmbSearchPriority, "9999")
         ModeSearch = False
     End Sub
 

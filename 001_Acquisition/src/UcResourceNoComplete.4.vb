@@ -104,7 +104,7 @@ Partial Public Class UcResourceNoComplete
             Me.cmbStatus.DataSource = dt
             Me.cmbStatus.DisplayMember = "PROCESSNAME"
             Me.cmbStatus.ValueMember = "PCSID"
-            Me.cmbStatus.SelectedValue = "9999"
+            SelectValue(Me.cmbStatus, "9999")
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 6, 1) + vbNewLine + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
@@ -120,7 +120,7 @@ Partial Public Class UcResourceNoComplete
             Me.cmbCycle.DataSource = dt
             Me.cmbCycle.DisplayMember = "CYCDESC"
             Me.cmbCycle.ValueMember = "CYCID"
-            Me.cmbCycle.SelectedValue = "9999"
+            SelectValue(Me.cmbCycle, "9999")
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 7, 1) + vbNewLine + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
@@ -194,7 +194,7 @@ Partial Public Class UcResourceNoComplete
             For Each r As DataRow In rows
                 If r("upid").ToString = dgvSuggestion.CurrentRow.Cells("Colupid").Value.ToString Then row = r
             Next
-            cmbMatType.SelectedValue = row("mattypeid").ToString
+            SelectValue(cmbMatType, row("mattypeid").ToString)
             ShowResource(pnlDetail, row)
             ShowBudget(row, txtBName, txtBCode, txtBAmount, txtBBalance, txtBBalanceTemp)
             txtRepeat.Text = row("repeatnote").ToString

@@ -90,7 +90,7 @@ Public Class UcResourceSearch
                 Me.cmbSPrio.DataSource = dtPrio
                 Me.cmbSPrio.DisplayMember = dtPrio.Columns("PRIONAME").ToString
                 Me.cmbSPrio.ValueMember = dtPrio.Columns("PRIOID").ToString
-                Me.cmbSPrio.SelectedValue = "9999"
+                SelectValue(Me.cmbSPrio, "9999")
             End If
         Catch ex As Exception
             ' Error codes read "06.formID.n.1", where n names the method: 1 here, up to 10 in
@@ -114,7 +114,7 @@ Public Class UcResourceSearch
                 Me.cmbPatron.DataSource = dt
                 Me.cmbPatron.DisplayMember = dt.Columns("USERSUGGEST").ToString
                 Me.cmbPatron.ValueMember = dt.Columns("PATRONID").ToString
-                Me.cmbPatron.SelectedValue = "9999"
+                SelectValue(Me.cmbPatron, "9999")
             Else
                 Dim dr As DataRow
                 dr = dt.NewRow
@@ -124,7 +124,7 @@ Public Class UcResourceSearch
                 Me.cmbPatron.DataSource = dt
                 Me.cmbPatron.DisplayMember = dt.Columns("USERSUGGEST").ToString
                 Me.cmbPatron.ValueMember = dt.Columns("PATRONID").ToString
-                Me.cmbPatron.SelectedValue = "9999"
+                SelectValue(Me.cmbPatron, "9999")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 2, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -161,7 +161,7 @@ Public Class UcResourceSearch
                 Me.cmbSearchBudget.DataSource = dt
                 Me.cmbSearchBudget.DisplayMember = dt.Columns("UNITNAME").ToString
                 Me.cmbSearchBudget.ValueMember = dt.Columns("UPID").ToString
-                Me.cmbSearchBudget.SelectedValue = "9999"
+                SelectValue(Me.cmbSearchBudget, "9999")
             Else
                 Dim dr As DataRow
                 dr = dt.NewRow
@@ -171,7 +171,7 @@ Public Class UcResourceSearch
                 Me.cmbSearchBudget.DataSource = dt
                 Me.cmbSearchBudget.DisplayMember = dt.Columns("UNITNAME").ToString
                 Me.cmbSearchBudget.ValueMember = dt.Columns("UPID").ToString
-                Me.cmbSearchBudget.SelectedValue = "9999"
+                SelectValue(Me.cmbSearchBudget, "9999")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 4, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -194,7 +194,7 @@ Public Class UcResourceSearch
                 Me.cmblocation.ValueMember = dt.Columns("LOCATIONID").ToString
                 ' Unlike the other filters, location starts at the officer's own location rather
                 ' than "all".
-                Me.cmblocation.SelectedValue = objClass.GetOfficerLocation(Users.UserID)
+                SelectValue(Me.cmblocation, objClass.GetOfficerLocation(Users.UserID))
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 5, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -213,7 +213,7 @@ Public Class UcResourceSearch
                 Me.cmbStatus.DataSource = dt
                 Me.cmbStatus.DisplayMember = dt.Columns("PROCESSNAME").ToString
                 Me.cmbStatus.ValueMember = dt.Columns("PCSID").ToString
-                Me.cmbStatus.SelectedValue = "9999"
+                SelectValue(Me.cmbStatus, "9999")
             Else
                 Dim dr As DataRow
                 dr = dt.NewRow
@@ -223,7 +223,7 @@ Public Class UcResourceSearch
                 Me.cmbStatus.DataSource = dt
                 Me.cmbStatus.DisplayMember = dt.Columns("PROCESSNAME").ToString
                 Me.cmbStatus.ValueMember = dt.Columns("PCSID").ToString
-                Me.cmbStatus.SelectedValue = "9999"
+                SelectValue(Me.cmbStatus, "9999")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 6, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -247,7 +247,7 @@ Public Class UcResourceSearch
                 Me.cmbCycle.DataSource = dt
                 Me.cmbCycle.DisplayMember = dt.Columns("CYCDESC").ToString
                 Me.cmbCycle.ValueMember = dt.Columns("CYCID").ToString
-                Me.cmbCycle.SelectedValue = "9999"
+                SelectValue(Me.cmbCycle, "9999")
 
             Else
                 Dim dr As DataRow
@@ -258,7 +258,7 @@ Public Class UcResourceSearch
                 Me.cmbCycle.DataSource = dt
                 Me.cmbCycle.DisplayMember = dt.Columns("CYCDESC").ToString
                 Me.cmbCycle.ValueMember = dt.Columns("CYCID").ToString
-                Me.cmbCycle.SelectedValue = "9999"
+                SelectValue(Me.cmbCycle, "9999")
             End If
 
         Catch ex As Exception
@@ -479,7 +479,7 @@ Public Class UcResourceSearch
             If dt.Rows.Count > 0 Then
                 For i As Integer = 0 To dt.Rows.Count - 1
 
-                    Me.cmbMatType.SelectedValue = dt.Rows(i)("MATTYPEID").ToString
+                    SelectValue(Me.cmbMatType, dt.Rows(i)("MATTYPEID").ToString)
                     Me.txtApprover.Text = objClass.GetUserNameByMemberid(dt.Rows(i)("PATRONID").ToString)
                     Me.txtEmail.Text = objClass.GetUserEmailbyMemberid(dt.Rows(i)("PATRONID").ToString)
                     BudgetID = dt.Rows(i)("upid").ToString
@@ -548,12 +548,12 @@ Public Class UcResourceSearch
                                         ' An empty publisher selects the "9999" entry of the
                                         ' detail control's publisher list.
                                         If dt.Rows(i)("PUBLISHERID").ToString = "" Then
-                                            .cmbPublisher.SelectedValue = "9999"
+                                            SelectValue(.cmbPublisher, "9999")
                                         Else
-                                            .cmbPublisher.SelectedValue = dt.Rows(i)("PUBLISHERID").ToString
+                                            SelectValue(.cmbPublisher, dt.Rows(i)("PUBLISHERID").ToString)
                                         End If
-                                        .cmbLanguage.SelectedValue = dt.Rows(i)("langcode").ToString
-                                        .cmbPriority.SelectedValue = dt.Rows(i)("PRIOID").ToString
+                                        SelectValue(.cmbLanguage, dt.Rows(i)("langcode").ToString)
+                                        SelectValue(.cmbPriority, dt.Rows(i)("PRIOID").ToString)
                                         .txtQuantity.Text = dt.Rows(i)("quantity").ToString
                                         .txtReason.Text = dt.Rows(i)("REASON").ToString
 
@@ -587,13 +587,13 @@ Public Class UcResourceSearch
                                         .txtYear.Text = dt.Rows(i)("YEAR").ToString
 
                                         If dt.Rows(i)("PUBLISHERID").ToString = "" Then
-                                            .cmbPublisher.SelectedValue = "9999"
+                                            SelectValue(.cmbPublisher, "9999")
                                         Else
-                                            .cmbPublisher.SelectedValue = dt.Rows(i)("PUBLISHERID").ToString
+                                            SelectValue(.cmbPublisher, dt.Rows(i)("PUBLISHERID").ToString)
                                         End If
 
-                                        .cmbLanguage.SelectedValue = dt.Rows(i)("langcode").ToString
-                                        .cmbPriority.SelectedValue = dt.Rows(i)("PRIOID").ToString
+                                        SelectValue(.cmbLanguage, dt.Rows(i)("langcode").ToString)
+                                        SelectValue(.cmbPriority, dt.Rows(i)("PRIOID").ToString)
                                         .txtQuantity.Text = dt.Rows(i)("quantity").ToString
                                         .txtReason.Text = dt.Rows(i)("REASON").ToString
 
@@ -601,7 +601,7 @@ Public Class UcResourceSearch
                                         If Not IsDBNull(dt.Rows(i)("NETPRICE")) Then .txtNetprice.Text = CDbl(dt.Rows(i)("NETPRICE").ToString).ToString("#,##0.00")
 
                                         .txtSystem.Text = dt.Rows(i)("systemrequire").ToString
-                                        .cmbType.SelectedValue = dt.Rows(i)("mediatype").ToString
+                                        SelectValue(.cmbType, dt.Rows(i)("mediatype").ToString)
                                     End With
                                 End If
                             Next
@@ -630,12 +630,12 @@ Public Class UcResourceSearch
                                         .txtYear.Text = dt.Rows(i)("YEAR").ToString
 
                                         If dt.Rows(i)("PUBLISHERID").ToString = "" Then
-                                            .cmbPublisher.SelectedValue = "9999"
+                                            SelectValue(.cmbPublisher, "9999")
                                         Else
-                                            .cmbPublisher.SelectedValue = dt.Rows(i)("PUBLISHERID").ToString
+                                            SelectValue(.cmbPublisher, dt.Rows(i)("PUBLISHERID").ToString)
                                         End If
-                                        .cmbLanguage.SelectedValue = dt.Rows(i)("langcode").ToString
-                                        .cmbPriority.SelectedValue = dt.Rows(i)("PRIOID").ToString
+                                        SelectValue(.cmbLanguage, dt.Rows(i)("langcode").ToString)
+                                        SelectValue(.cmbPriority, dt.Rows(i)("PRIOID").ToString)
                                         .txtQuantity.Text = dt.Rows(i)("quantity").ToString
                                         .txtReason.Text = dt.Rows(i)("REASON").ToString
 
@@ -643,7 +643,7 @@ Public Class UcResourceSearch
                                         If Not IsDBNull(dt.Rows(i)("NETPRICE")) Then .txtNetprice.Text = CDbl(dt.Rows(i)("NETPRICE").ToString).ToString("#,##0.00")
 
                                         .txtSystem.Text = dt.Rows(i)("systemrequire").ToString
-                                        .cmbType.SelectedValue = dt.Rows(i)("mediatype").ToString
+                                        SelectValue(.cmbType, dt.Rows(i)("mediatype").ToString)
                                     End With
                                 End If
                             Next
@@ -929,9 +929,9 @@ Public Class UcResourceSearch
     ''' </summary>
     Private Sub btnClearSearch_Click(sender As Object, e As EventArgs) Handles btnClearSearch.Click
         txtSearch.Text = ""
-        cmblocation.SelectedValue = "9999"
-        cmbSearchBudget.SelectedValue = "9999"
-        cmbStatus.SelectedValue = "9999"
+        SelectValue(cmblocation, "9999")
+        SelectValue(cmbSearchBudget, "9999")
+        SelectValue(cmbStatus, "9999")
     End Sub
 
     ''' <summary>

@@ -125,7 +125,7 @@ Partial Public Class UcThanksResource
                 cmblocation.ValueMember = dt.Columns("LOCATIONID").ToString
                 ' Preselects the officer's own location, the same value Refresh passes to
                 ' Query_CMP, so the combo and the first result list agree.
-                cmblocation.SelectedValue = objClass.GetOfficerLocation(Users.UserID)
+                SelectValue(cmblocation, objClass.GetOfficerLocation(Users.UserID))
             End If
 
         Catch ex As Exception
@@ -156,7 +156,7 @@ Partial Public Class UcThanksResource
                 cmbSearchVendor.DataSource = dt
                 cmbSearchVendor.DisplayMember = dt.Columns("VDNAME").ToString
                 cmbSearchVendor.ValueMember = dt.Columns("VDID").ToString
-                cmbSearchVendor.SelectedValue = "9999"
+                SelectValue(cmbSearchVendor, "9999")
             Else
                 dr = dt.NewRow()
                 dr("VDID") = "9999"
@@ -165,7 +165,7 @@ Partial Public Class UcThanksResource
                 cmbSearchVendor.DataSource = dt
                 cmbSearchVendor.DisplayMember = dt.Columns("VDNAME").ToString
                 cmbSearchVendor.ValueMember = dt.Columns("VDID").ToString
-                cmbSearchVendor.SelectedValue = "9999"
+                SelectValue(cmbSearchVendor, "9999")
 
             End If
 

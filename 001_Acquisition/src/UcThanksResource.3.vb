@@ -266,17 +266,17 @@ Partial Public Class UcThanksResource
                                     .txtYear.Text = dt.Rows(i)("sgYEAR").ToString
                                     ' An empty donor or publisher is shown as "9999" in its combo.
                                     If dt.Rows(i)("vdid").ToString = "" Then
-                                        .cmbDoner.SelectedValue = "9999"
+                                        SelectValue(.cmbDoner, "9999")
                                     Else
-                                        .cmbDoner.SelectedValue = dt.Rows(i)("vdid").ToString
+                                        SelectValue(.cmbDoner, dt.Rows(i)("vdid").ToString)
                                     End If
                                     If dt.Rows(i)("SGPUBLISHER").ToString = "" Then
-                                        .cmbPublisher.SelectedValue = "9999"
+                                        SelectValue(.cmbPublisher, "9999")
                                     Else
-                                        .cmbPublisher.SelectedValue = dt.Rows(i)("SGPUBLISHER").ToString
+                                        SelectValue(.cmbPublisher, dt.Rows(i)("SGPUBLISHER").ToString)
                                     End If
-                                    .cmbLanguage.SelectedValue = dt.Rows(i)("langcode").ToString
-                                    .cmbPriority.SelectedValue = dt.Rows(i)("PRIOID").ToString
+                                    SelectValue(.cmbLanguage, dt.Rows(i)("langcode").ToString)
+                                    SelectValue(.cmbPriority, dt.Rows(i)("PRIOID").ToString)
                                     .txtQuantity.Text = dt.Rows(i)("sgquantity").ToString
                                     .txtReason.Text = dt.Rows(i)("sgREASON").ToString
 
@@ -318,21 +318,21 @@ Partial Public Class UcThanksResource
                                     .txtUnit.Text = dt.Rows(i)("UNIT").ToString
                                     .txtYear.Text = dt.Rows(i)("sgYEAR").ToString
                                     If dt.Rows(i)("vdid").ToString = "" Then
-                                        .cmbDoner.SelectedValue = "9999"
+                                        SelectValue(.cmbDoner, "9999")
                                     Else
-                                        .cmbDoner.SelectedValue = dt.Rows(i)("vdid").ToString
+                                        SelectValue(.cmbDoner, dt.Rows(i)("vdid").ToString)
                                     End If
                                     If dt.Rows(i)("SGPUBLISHER").ToString = "" Then
-                                        .cmbPublisher.SelectedValue = "9999"
+                                        SelectValue(.cmbPublisher, "9999")
                                     Else
-                                        .cmbPublisher.SelectedValue = dt.Rows(i)("SGPUBLISHER").ToString
+                                        SelectValue(.cmbPublisher, dt.Rows(i)("SGPUBLISHER").ToString)
                                     End If
-                                    .cmbLanguage.SelectedValue = dt.Rows(i)("langcode").ToString
-                                    .cmbPriority.SelectedValue = dt.Rows(i)("PRIOID").ToString
+                                    SelectValue(.cmbLanguage, dt.Rows(i)("langcode").ToString)
+                                    SelectValue(.cmbPriority, dt.Rows(i)("PRIOID").ToString)
                                     .txtQuantity.Text = dt.Rows(i)("sgquantity").ToString
                                     .txtReason.Text = dt.Rows(i)("sgREASON").ToString
                                     .txtSystem.Text = dt.Rows(i)("systemrequire").ToString
-                                    .cmbType.SelectedValue = dt.Rows(i)("mediatype").ToString
+                                    SelectValue(.cmbType, dt.Rows(i)("mediatype").ToString)
 
                                 End With
                             End If
@@ -366,21 +366,21 @@ Partial Public Class UcThanksResource
                                     .txtUnit.Text = dt.Rows(i)("UNIT").ToString
                                     .txtYear.Text = dt.Rows(i)("sgYEAR").ToString
                                     If dt.Rows(i)("vdid").ToString = "" Then
-                                        .cmbDoner.SelectedValue = "9999"
+                                        SelectValue(.cmbDoner, "9999")
                                     Else
-                                        .cmbDoner.SelectedValue = dt.Rows(i)("vdid").ToString
+                                        SelectValue(.cmbDoner, dt.Rows(i)("vdid").ToString)
                                     End If
                                     If dt.Rows(i)("SGPUBLISHER").ToString = "" Then
-                                        .cmbPublisher.SelectedValue = "9999"
+                                        SelectValue(.cmbPublisher, "9999")
                                     Else
-                                        .cmbPublisher.SelectedValue = dt.Rows(i)("SGPUBLISHER").ToString
+                                        SelectValue(.cmbPublisher, dt.Rows(i)("SGPUBLISHER").ToString)
                                     End If
-                                    .cmbLanguage.SelectedValue = dt.Rows(i)("langcode").ToString
-                                    .cmbPriority.SelectedValue = dt.Rows(i)("PRIOID").ToString
+                                    SelectValue(.cmbLanguage, dt.Rows(i)("langcode").ToString)
+                                    SelectValue(.cmbPriority, dt.Rows(i)("PRIOID").ToString)
                                     .txtQuantity.Text = dt.Rows(i)("sgquantity").ToString
                                     .txtReason.Text = dt.Rows(i)("sgREASON").ToString
                                     .txtSystem.Text = dt.Rows(i)("systemrequire").ToString
-                                    .cmbType.SelectedValue = dt.Rows(i)("mediatype").ToString
+                                    SelectValue(.cmbType, dt.Rows(i)("mediatype").ToString)
 
                                 End With
                             End If

@@ -121,13 +121,13 @@ Partial Public Class UcWaitExtend
 
             Else
                 For Each dr As DataRow In SRLDT.Rows
-                    cmbMatType.SelectedValue = dr("mattypeid").ToString
+                    SelectValue(cmbMatType, dr("mattypeid").ToString)
                     txtTitle.Text = dr("title").ToString
                     txtISSN.Text = dr("isbn").ToString
-                    cmbFreq.SelectedValue = dr("freqid").ToString
-                    cmbPublisher.SelectedValue = dr("publisherid").ToString
-                    cmbLanguage.SelectedValue = dr("langcode").ToString
-                    cmbPriority.SelectedValue = dr("PRIOID").ToString
+                    SelectValue(cmbFreq, dr("freqid").ToString)
+                    SelectValue(cmbPublisher, dr("publisherid").ToString)
+                    SelectValue(cmbLanguage, dr("langcode").ToString)
+                    SelectValue(cmbPriority, dr("PRIOID").ToString)
                     ' A blank price, net price or fee makes CDbl throw. The catch then shows the
                     ' error, and the fields not yet reached keep the previous title's values.
                     txtPrice.Text = CDbl(dr("price").ToString).ToString("#,##0.00")

@@ -224,7 +224,7 @@ Partial Public Class FrmSelectAcq
                 cmbCycle.DataSource = DT
                 cmbCycle.DisplayMember = DT.Columns("CYCDESC").ToString
                 cmbCycle.ValueMember = DT.Columns("CYCID").ToString
-                cmbCycle.SelectedValue = "9999"
+                SelectValue(cmbCycle, "9999")
             Else
                 all = DT.NewRow
                 all("CYCID") = "9999"
@@ -234,7 +234,7 @@ Partial Public Class FrmSelectAcq
                 cmbCycle.DataSource = DT
                 cmbCycle.DisplayMember = DT.Columns("CYCDESC").ToString
                 cmbCycle.ValueMember = DT.Columns("CYCID").ToString
-                cmbCycle.SelectedValue = "9999"
+                SelectValue(cmbCycle, "9999")
             End If
         Catch ex As Exception
             ' Error codes have the form "06.<formID>.<n>.1", and each loader uses its own n: cycle
@@ -259,7 +259,7 @@ Partial Public Class FrmSelectAcq
                 cmbPatron.DataSource = DT
                 cmbPatron.DisplayMember = DT.Columns("USERSUGGEST").ToString
                 cmbPatron.ValueMember = DT.Columns("PATRONID").ToString
-                cmbPatron.SelectedValue = "9999"
+                SelectValue(cmbPatron, "9999")
             End If
 
         Catch ex As Exception
@@ -280,7 +280,7 @@ Partial Public Class FrmSelectAcq
                 cmbSearchBudget.DataSource = DT
                 cmbSearchBudget.DisplayMember = DT.Columns("UNITNAME").ToString
                 cmbSearchBudget.ValueMember = DT.Columns("UPID").ToString
-                cmbSearchBudget.SelectedValue = "9999"
+                SelectValue(cmbSearchBudget, "9999")
             Else
                 all = DT.NewRow
                 all("UPID") = "9999"
@@ -290,7 +290,7 @@ Partial Public Class FrmSelectAcq
                 cmbSearchBudget.DataSource = DT
                 cmbSearchBudget.DisplayMember = DT.Columns("UNITNAME").ToString
                 cmbSearchBudget.ValueMember = DT.Columns("UPID").ToString
-                cmbSearchBudget.SelectedValue = "9999"
+                SelectValue(cmbSearchBudget, "9999")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 3, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -313,7 +313,7 @@ Partial Public Class FrmSelectAcq
                 cmblocation.DataSource = DT
                 cmblocation.DisplayMember = DT.Columns("LOCATIONNAME").ToString
                 cmblocation.ValueMember = DT.Columns("LOCATIONID").ToString
-                cmblocation.SelectedValue = "9999"
+                SelectValue(cmblocation, "9999")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 4, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -354,7 +354,7 @@ Partial Public Class FrmSelectAcq
                 cmbSearchPriority.DataSource = DT
                 cmbSearchPriority.DisplayMember = DT.Columns("PRIONAME").ToString
                 cmbSearchPriority.ValueMember = DT.Columns("PRIOID").ToString
-                cmbSearchPriority.SelectedValue = "9999"
+                SelectValue(cmbSearchPriority, "9999")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 6, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

@@ -74,7 +74,7 @@ Partial Public Class UcWaitExtend
                 cmbPatron.DataSource = dt
                 cmbPatron.DisplayMember = dt.Columns("USERSUGGEST").ToString
                 cmbPatron.ValueMember = dt.Columns("PATRONID").ToString
-                cmbPatron.SelectedValue = "9999"
+                SelectValue(cmbPatron, "9999")
             Else
                 Dim row As DataRow
                 row = dt.NewRow
@@ -84,7 +84,7 @@ Partial Public Class UcWaitExtend
                 cmbPatron.DataSource = dt
                 cmbPatron.DisplayMember = dt.Columns("USERSUGGEST").ToString
                 cmbPatron.ValueMember = dt.Columns("PATRONID").ToString
-                cmbPatron.SelectedValue = "9999"
+                SelectValue(cmbPatron, "9999")
             End If
         Catch ex As Exception
             ' Error codes follow "06.<formId>.<method>.1". The method number is unique to each
@@ -112,7 +112,7 @@ Partial Public Class UcWaitExtend
                 cmbCycle.DataSource = dt
                 cmbCycle.DisplayMember = dt.Columns("CYCDESC").ToString
                 cmbCycle.ValueMember = dt.Columns("CYCID").ToString
-                cmbCycle.SelectedValue = "9999"
+                SelectValue(cmbCycle, "9999")
             Else
                 row = dt.NewRow
                 row("CYCID") = "9999"
@@ -121,7 +121,7 @@ Partial Public Class UcWaitExtend
                 cmbCycle.DataSource = dt
                 cmbCycle.DisplayMember = dt.Columns("CYCDESC").ToString
                 cmbCycle.ValueMember = dt.Columns("CYCID").ToString
-                cmbCycle.SelectedValue = "9999"
+                SelectValue(cmbCycle, "9999")
             End If
 
         Catch ex As Exception
@@ -147,7 +147,7 @@ Partial Public Class UcWaitExtend
                 cmbSearchBudget.DataSource = dt
                 cmbSearchBudget.DisplayMember = dt.Columns("UNITNAME").ToString
                 cmbSearchBudget.ValueMember = dt.Columns("UPID").ToString
-                cmbSearchBudget.SelectedValue = "9999"
+                SelectValue(cmbSearchBudget, "9999")
             Else
                 Dim row As DataRow
                 row = dt.NewRow
@@ -157,7 +157,7 @@ Partial Public Class UcWaitExtend
                 cmbSearchBudget.DataSource = dt
                 cmbSearchBudget.DisplayMember = dt.Columns("UNITNAME").ToString
                 cmbSearchBudget.ValueMember = dt.Columns("UPID").ToString
-                cmbSearchBudget.SelectedValue = "9999"
+                SelectValue(cmbSearchBudget, "9999")
             End If
 
 
@@ -180,7 +180,7 @@ Partial Public Class UcWaitExtend
             cmbFreq.DataSource = dt
             cmbFreq.DisplayMember = dt.Columns("freqdesc").ToString
             cmbFreq.ValueMember = dt.Columns("freqid").ToString
-            cmbFreq.SelectedValue = "x"
+            SelectValue(cmbFreq, "x")
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", New Object() {"06", formId, 4, 1}) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
@@ -207,7 +207,7 @@ Partial Public Class UcWaitExtend
                 cmblocation.ValueMember = dt.Columns("LOCATIONID").ToString
                 ' Starts the filter on the location returned for the logged-in officer rather than
                 ' on "all". The "9999" row is still available to widen the search.
-                cmblocation.SelectedValue = objClass.GetOfficerLocation(Users.UserID)
+                SelectValue(cmblocation, objClass.GetOfficerLocation(Users.UserID))
             End If
 
         Catch ex As Exception
@@ -226,7 +226,7 @@ Partial Public Class UcWaitExtend
                 cmbLanguage.DataSource = dt
                 cmbLanguage.DisplayMember = dt.Columns("NAME").ToString
                 cmbLanguage.ValueMember = dt.Columns("LANGCODE").ToString
-                cmbLanguage.SelectedValue = "tha"
+                SelectValue(cmbLanguage, "tha")
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", New Object() {"06", formId, 6, 1}) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -262,7 +262,7 @@ Partial Public Class UcWaitExtend
                 cmbPriority.DisplayMember = dt.Columns("PRIONAME").ToString
                 cmbPriority.ValueMember = dt.Columns("PRIOID").ToString
                 ' The default priority comes from AcqClass, not from the first row of the list.
-                cmbPriority.SelectedValue = objClass.GetPrioID
+                SelectValue(cmbPriority, objClass.GetPrioID)
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", New Object() {"06", formId, 8, 1}) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -281,7 +281,7 @@ Partial Public Class UcWaitExtend
                 cmbPublisher.DataSource = dt
                 cmbPublisher.DisplayMember = dt.Columns("VDNAME").ToString
                 cmbPublisher.ValueMember = dt.Columns("VDID").ToString
-                cmbPublisher.SelectedValue = "0"
+                SelectValue(cmbPublisher, "0")
 
             End If
 

@@ -312,7 +312,7 @@ Public NotInheritable Class FrmListReviewFiles
             tscType.ComboBox.DisplayMember = "typename"
             tscType.ComboBox.ValueMember = "typeid"
             tscType.ComboBox.DataSource = dt
-            tscType.ComboBox.SelectedValue = 0
+            tscType.ComboBox.SelectedValue = CShort(0)
         End If
     End Sub
 

@@ -212,8 +212,9 @@ Partial Public Class FrmPTRenew
         End Try
     End Function
     Private Sub dgvExpired_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvExpired.CellDoubleClick
-        txtUserCode.Text = dgvExpired.Item("colUsercode", e.RowIndex).Value.ToString
+        ' The tab is shown first: Mono shows no text set in a tab page's boxes before their first showing.
         TabControl1.SelectedIndex = 2
+        txtUserCode.Text = dgvExpired.Item("colUsercode", e.RowIndex).Value.ToString
         ' The user is loaded only when the code resolves to a non-empty id.
         userid = PTUser.getUserid(txtUserCode.Text)
         If userid <> "" Then
@@ -389,8 +390,9 @@ Partial Public Class FrmPTRenew
 #End Region
 
     Private Sub dgvWillExpire_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvWillExpire.CellDoubleClick
-        txtUserCode.Text = dgvWillExpire.Item("colWUsercode", e.RowIndex).Value.ToString
+        ' The tab is shown first: Mono shows no text set in a tab page's boxes before their first showing.
         TabControl1.SelectedIndex = 2
+        txtUserCode.Text = dgvWillExpire.Item("colWUsercode", e.RowIndex).Value.ToString
         userid = PTUser.getUserid(txtUserCode.Text)
         If userid <> "" Then
             LoadUser()

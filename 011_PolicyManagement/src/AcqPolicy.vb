@@ -213,8 +213,8 @@ Public Class AcqPolicy
                     Dim p = cmd.ExecuteScalar
                     parentUp = If(p Is Nothing OrElse IsDBNull(p), "0", p.ToString)
                 End If
-                cmd.CommandText = "insert into lib_acqunitpolicy(upid, budgetid, unitid, userid, amount, status, lendflag, transferflag, parentup, balance, balancetemp, officerid, rootparent)" &
-                    " values(lib_acqunitpolicy_seq.nextval, " & CLng(Val(NewBudget)) & ", " & CLng(Val(dr("unitid").ToString)) & ", " & NumOrNull(dr("userid")) &
+                cmd.CommandText = "insert into lib_acqunitpolicy(budgetid, unitid, userid, amount, status, lendflag, transferflag, parentup, balance, balancetemp, officerid, rootparent)" &
+                    " values(" & CLng(Val(NewBudget)) & ", " & CLng(Val(dr("unitid").ToString)) & ", " & NumOrNull(dr("userid")) &
                     ", 0, 0, " & NumOrNull(dr("lendflag")) & ", " & NumOrNull(dr("transferflag")) & ", " & parentUp & ", 0, 0, " &
                     NumOrNull(dr("officerid")) & ", " & NumOrNull(dr("rootparent")) & ")"
                 cmd.ExecuteNonQuery()
@@ -348,12 +348,12 @@ Public Class AcqPolicy
         realbalance += realamount
         tempbalance += tempamount
         Dim inv = Globalization.CultureInfo.InvariantCulture
-        strSQL = "insert into lib_acqtransaction(acqtstid, unitid, upid, budgetid"
+        strSQL = "insert into lib_acqtransaction(unitid, upid, budgetid"
         If acqitem <> "" Then strSQL &= ", acqitemid"
         If bgsourceid <> "" Then strSQL &= ", bgsourceid"
         If docid <> "" Then strSQL &= ", acqtstdocno"
         strSQL &= ", acqtstdate, acqtsttime, balancestart, realamount, realbalance, tempamount, tempbalance, tstypeid, note)"
-        strSQL &= " values(lib_acqtransaction_seq.nextval, " & CLng(Val(unitid)) & ", " & CLng(Val(upid)) & ", " & CLng(Val(budgetid))
+        strSQL &= " values(" & CLng(Val(unitid)) & ", " & CLng(Val(upid)) & ", " & CLng(Val(budgetid))
         If acqitem <> "" Then strSQL &= ", " & CLng(Val(acqitem))
         If bgsourceid <> "" Then strSQL &= ", " & CLng(Val(bgsourceid))
         If docid <> "" Then strSQL &= ", '" & docid.Replace("'", "''") & "'"

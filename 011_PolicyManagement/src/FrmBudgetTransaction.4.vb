@@ -491,7 +491,8 @@ Partial Public Class FrmBudgetTransaction
     ''' breaks this handler.
     ''' </summary>
     Private Sub dgvAPV_SelectionChanged(sender As Object, e As EventArgs) Handles dgvAPV.SelectionChanged
-
+        ' Mono raises SelectionChanged while it rebinds the grid, before there is a current row.
+        If dgvAPV.CurrentRow Is Nothing Then Exit Sub
         _BorrowerUnit = dgvAPV.CurrentRow.Cells("Colborrower").Value.ToString
         _lenderUnit = dgvAPV.CurrentRow.Cells("Collender").Value.ToString
 

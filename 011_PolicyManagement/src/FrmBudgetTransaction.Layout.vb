@@ -1,7 +1,7 @@
 ''' <summary>
-''' The layout of FrmBudgetTransaction, whose designer pieces hold only its fields: the tab pages in
-''' their tab controls, each page's controls flowing in the order they were declared, tool strip
-''' items in their strips, grid columns in the grid the code reads them from.
+''' The layout of FrmBudgetTransaction, whose designer pieces hold only its fields: the budget tree
+''' of the year on the left, the selected unit's budget and sub-budgets above, its transfers,
+''' borrowings and approvals in tabs below; grid columns in the grid the code reads them from.
 ''' </summary>
 Partial Class FrmBudgetTransaction
     <System.Diagnostics.DebuggerStepThrough()>
@@ -388,449 +388,321 @@ Partial Class FrmBudgetTransaction
         Me.Colfiledoc2.Name = "Colfiledoc2"
         Me.Colfile2 = New System.Windows.Forms.DataGridViewImageColumn()
         Me.Colfile2.Name = "Colfile2"
-        Dim flows As New Dictionary(Of Control, FlowLayoutPanel)
-        Dim place As Action(Of Control, Control, Boolean) = Sub(host, c, breakAfter)
-                                                              If Not flows.ContainsKey(host) Then
-                                                                  flows(host) = New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True, .WrapContents = True}
-                                                                  host.Controls.Add(flows(host))
-                                                              End If
-                                                              flows(host).Controls.Add(c)
-                                                              flows(host).SetFlowBreak(c, breakAfter)
-                                                          End Sub
-        Dim pnlLeft As New Panel With {.Dock = DockStyle.Left, .Width = 340, .Name = "pnlLayoutLeft"}
-        Me.dgvSubbudget.Size = New Size(300, 280)
+        ' Left: the year's budget tree with its year navigation and colour legend.
+        Dim pnlLeft As New Panel With {.Dock = DockStyle.Left, .Width = 330, .Name = "pnlLayoutLeft"}
+        Me.TableLayoutPanel5.Dock = DockStyle.Top
+        Me.TableLayoutPanel5.AutoSize = True
+        Me.TableLayoutPanel5.ColumnCount = 6
+        Me.lblYearNav.Text = "ปีงบประมาณ"
+        Me.lblYearNav.AutoSize = True
+        Me.lblYearNav.Anchor = AnchorStyles.Left
+        Me.btnFirst.Text = "|<"
+        Me.btnPrev.Text = "<"
+        Me.btnNext.Text = ">"
+        Me.btnLast.Text = ">|"
+        Me.txtYearNav.Width = 60
+        For Each c As Control In {Me.btnFirst, Me.btnPrev, Me.btnNext, Me.btnLast}
+            c.Width = 32
+        Next
+        Me.TableLayoutPanel5.Controls.AddRange({Me.lblYearNav, Me.btnFirst, Me.btnPrev, Me.txtYearNav, Me.btnNext, Me.btnLast})
+        Me.trvBudget.Dock = DockStyle.Fill
+        Me.trvBudget.HideSelection = False
+        Me.trvBudget.ImageList = Me.imgIcon
+        Me.pnlNote.Dock = DockStyle.Bottom
+        Me.pnlNote.Height = 130
+        Me.trvNote.Dock = DockStyle.Fill
+        Me.trvNote.ImageList = Me.imgIcon
+        Me.Label12.Text = "สัญลักษณ์"
+        Me.Label12.Dock = DockStyle.Top
+        Me.pnlNote.Controls.Add(Me.trvNote)
+        Me.pnlNote.Controls.Add(Me.Label12)
+        Me.StatusStrip1.Dock = DockStyle.Bottom
+        Me.stsLabel.Text = ""
+        Me.StatusStrip1.Items.Add(Me.stsLabel)
+        pnlLeft.Controls.Add(Me.trvBudget)
+        pnlLeft.Controls.Add(Me.TableLayoutPanel5)
+        pnlLeft.Controls.Add(Me.pnlNote)
+        pnlLeft.Controls.Add(Me.StatusStrip1)
+        Me.imgList.ImageSize = New Size(16, 16)
+        Me.imgIcon.ImageSize = New Size(16, 16)
+        Me.TransferToolStripMenuItem.Text = "โอนงบประมาณ"
+        Me.BorrowToolStripMenuItem.Text = "ยืมงบประมาณ"
+        Me.ContextMenuStrip1.Items.AddRange({Me.TransferToolStripMenuItem, Me.BorrowToolStripMenuItem})
+        ' Top right: the selected unit's budget and its sub-budgets.
+        Dim pnlTop As New Panel With {.Dock = DockStyle.Top, .Height = 250, .Name = "pnlLayoutTop"}
+        Me.grbMainBudget.Text = "รายละเอียดงบประมาณ"
+        Me.grbMainBudget.Dock = DockStyle.Fill
+        Me.TableLayoutPanel3.Dock = DockStyle.Fill
+        Me.TableLayoutPanel3.ColumnCount = 4
+        Me.TableLayoutPanel3.AutoScroll = True
+        Dim rows()() As Control = {
+            New Control() {Me.lblYear, Me.txtYear, Me.lblCode, Me.txtCode},
+            New Control() {Me.lblNameTh, Me.txtNameTH, Me.lblNameEng, Me.txtNameENG},
+            New Control() {Me.lblStartDate, Me.dtpStart, Me.lblEndDate, Me.dtpEnd},
+            New Control() {Me.Label16, Me.dtpLastuse, Me.Label15, Me.txtPatron},
+            New Control() {Me.lblAmount, Me.txtAmount, Me.lblBalance, Me.txtBalance},
+            New Control() {Me.Label3, Me.txtBalanceTemp, Me.lblApprover, Me.txtApprover},
+            New Control() {Me.Label17, Me.lblMoney, Me.ckbTransfer, Nothing}}
+        Dim texts() As String = {"ปีงบประมาณ", "รหัส", "ชื่อหน่วยงาน (ไทย)", "ชื่อหน่วยงาน (อังกฤษ)", "วันเริ่มต้น", "วันสิ้นสุด",
+                                 "ใช้ได้ถึงวันที่", "ผู้รับผิดชอบ", "งบประมาณ", "คงเหลือ", "คงเหลือ (จอง)", "ผู้อนุมัติ", "งบย่อยรวม"}
+        Dim t As Integer = 0
+        Me.lblPath.AutoSize = True
+        Me.lblPath.Text = ""
+        Me.TableLayoutPanel3.Controls.Add(Me.lblPath, 0, 0)
+        Me.TableLayoutPanel3.SetColumnSpan(Me.lblPath, 4)
+        For r As Integer = 0 To rows.Length - 1
+            For c As Integer = 0 To 3
+                Dim ctl = rows(r)(c)
+                If ctl Is Nothing Then Continue For
+                If TypeOf ctl Is Label AndAlso ctl IsNot Me.lblMoney Then
+                    ctl.Text = texts(t) : t += 1
+                    CType(ctl, Label).AutoSize = True
+                    ctl.Anchor = AnchorStyles.Left
+                ElseIf TypeOf ctl Is TextBox Then
+                    ctl.Width = 200
+                    CType(ctl, TextBox).ReadOnly = True
+                End If
+                Me.TableLayoutPanel3.Controls.Add(ctl, c, r + 1)
+            Next
+        Next
+        Me.lblMoney.AutoSize = True
+        Me.lblMoney.Anchor = AnchorStyles.Left
+        Me.ckbTransfer.Text = "อนุญาตให้โอน/ยืมงบประมาณ"
+        Me.ckbTransfer.AutoSize = True
+        Me.TableLayoutPanel3.SetColumnSpan(Me.ckbTransfer, 2)
+        Me.grbMainBudget.Controls.Add(Me.TableLayoutPanel3)
+        Me.grbSubbudget.Text = "งบประมาณย่อย"
+        Me.grbSubbudget.Dock = DockStyle.Right
+        Me.grbSubbudget.Width = 380
+        Me.dgvSubbudget.Dock = DockStyle.Fill
         Me.dgvSubbudget.AllowUserToAddRows = False
         Me.dgvSubbudget.RowHeadersVisible = False
+        Me.dgvSubbudget.ReadOnly = True
         Me.dgvSubbudget.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-        place(pnlLeft, Me.dgvSubbudget, True)
-        Me.trvBudget.Size = New Size(300, 360)
-        place(pnlLeft, Me.trvBudget, True)
-        Me.btnFirst.Text = "First"
-        Me.btnFirst.AutoSize = True
-        place(pnlLeft, Me.btnFirst, True)
-        Me.txtYearNav.Width = 220
-        place(pnlLeft, Me.txtYearNav, True)
-        Me.btnPrev.Text = "Prev"
-        Me.btnPrev.AutoSize = True
-        place(pnlLeft, Me.btnPrev, True)
-        Me.btnNext.Text = "Next"
-        Me.btnNext.AutoSize = True
-        place(pnlLeft, Me.btnNext, True)
-        Me.btnLast.Text = "Last"
-        Me.btnLast.AutoSize = True
-        place(pnlLeft, Me.btnLast, True)
-        Me.lblYearNav.Text = "Year Nav"
-        Me.lblYearNav.AutoSize = True
-        place(pnlLeft, Me.lblYearNav, False)
-        Me.tsbSubbudget.Dock = DockStyle.Top
-        pnlLeft.Controls.Add(Me.tsbSubbudget)
-        Me.tsbAddSubbudget.Text = "Add Subbudget"
-        Me.tsbAddSubbudget.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.tsbSubbudget.Items.Add(Me.tsbAddSubbudget)
-        Me.imgList.ImageSize = New Size(16, 16)
-        For i As Integer = 0 To 5 : Me.imgList.Images.Add(New Bitmap(16, 16)) : Next
-        Me.StatusStrip1.Dock = DockStyle.Bottom
-        pnlLeft.Controls.Add(Me.StatusStrip1)
-        Me.stsLabel.Text = "sts Label"
-        Me.StatusStrip1.Items.Add(Me.stsLabel)
-        Me.TransferToolStripMenuItem.Text = "Transfer Tool Strip Menu Item"
-        Me.ContextMenuStrip1.Items.Add(Me.TransferToolStripMenuItem)
-        Me.BorrowToolStripMenuItem.Text = "Borrow Tool Strip Menu Item"
-        Me.ContextMenuStrip1.Items.Add(Me.BorrowToolStripMenuItem)
-        Me.Label2.Text = "Combo Box 2"
-        Me.Label2.AutoSize = True
-        place(pnlLeft, Me.Label2, False)
-        Me.ToolStrip2.Dock = DockStyle.Top
-        pnlLeft.Controls.Add(Me.ToolStrip2)
-        Me.tsbSend.Text = "Send"
-        Me.tsbSend.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.ToolStrip2.Items.Add(Me.tsbSend)
-        Me.tsbLend.Text = "Lend"
-        Me.tsbLend.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.ToolStrip2.Items.Add(Me.tsbLend)
-        Me.tsbTransfer.Text = "Transfer"
-        Me.tsbTransfer.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.ToolStrip2.Items.Add(Me.tsbTransfer)
-        Me.TabControl1.Size = New Size(900, 480)
+        Me.grbSubbudget.Controls.Add(Me.dgvSubbudget)
+        pnlTop.Controls.Add(Me.grbMainBudget)
+        pnlTop.Controls.Add(Me.grbSubbudget)
+        ' Bottom right: transfers, borrowings and approvals. TabPage3 comes fourth: the constructor
+        ' disposes the page at index 3.
         Me.TabControl1.Dock = DockStyle.Fill
-        Me.TabPage3.Text = "Page 3"
-        Me.TabControl1.TabPages.Add(Me.TabPage3)
-        Me.TabPage5.Text = "Page 5"
-        Me.TabControl1.TabPages.Add(Me.TabPage5)
-        Me.ToolStrip1.Dock = DockStyle.Top
-        Me.TabPage5.Controls.Add(Me.ToolStrip1)
-        Me.tsbSearch.Text = "Search"
-        Me.tsbSearch.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.ToolStrip1.Items.Add(Me.tsbSearch)
-        Me.tsbNewTransfer.Text = "New Transfer"
-        Me.tsbNewTransfer.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.ToolStrip1.Items.Add(Me.tsbNewTransfer)
-        Me.tsbPrint.Text = "Print"
-        Me.tsbPrint.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.ToolStrip1.Items.Add(Me.tsbPrint)
-        Me.TabPage1.Text = "Page 1"
-        Me.TabControl1.TabPages.Add(Me.TabPage1)
-        Me.ToolStrip3.Dock = DockStyle.Top
-        Me.TabPage1.Controls.Add(Me.ToolStrip3)
-        Me.ToolStripButton1.Text = "Tool Strip Button 1"
-        Me.ToolStripButton1.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.ToolStrip3.Items.Add(Me.ToolStripButton1)
-        Me.tsbNewLend.Text = "New Lend"
-        Me.tsbNewLend.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.ToolStrip3.Items.Add(Me.tsbNewLend)
-        Me.ToolStripButton3.Text = "Tool Strip Button 3"
-        Me.ToolStripButton3.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.ToolStrip3.Items.Add(Me.ToolStripButton3)
-        Me.TabPage2.Text = "Page 2"
-        Me.TabControl1.TabPages.Add(Me.TabPage2)
-        Me.dgvBudget.Size = New Size(900, 280)
-        Me.dgvBudget.AllowUserToAddRows = False
-        Me.dgvBudget.RowHeadersVisible = False
-        Me.dgvBudget.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-        place(Me.TabPage2, Me.dgvBudget, True)
-        Me.dgvLend.Size = New Size(900, 280)
-        Me.dgvLend.AllowUserToAddRows = False
-        Me.dgvLend.RowHeadersVisible = False
-        Me.dgvLend.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-        place(Me.TabPage2, Me.dgvLend, True)
-        Me.dgvAPV.Size = New Size(900, 280)
-        Me.dgvAPV.AllowUserToAddRows = False
-        Me.dgvAPV.RowHeadersVisible = False
-        Me.dgvAPV.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-        place(Me.TabPage2, Me.dgvAPV, True)
-        Me.ToolStrip4.Dock = DockStyle.Top
-        Me.TabPage2.Controls.Add(Me.ToolStrip4)
-        Me.ToolStripButton5.Text = "Tool Strip Button 5"
-        Me.ToolStripButton5.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.ToolStrip4.Items.Add(Me.ToolStripButton5)
-        Me.Label6.Text = "Combo Box 2"
-        Me.Label6.AutoSize = True
-        place(Me.TabPage2, Me.Label6, False)
-        Me.ComboBox2.Width = 220
-        place(Me.TabPage2, Me.ComboBox2, True)
-        Me.TextBox2.Width = 220
-        place(Me.TabPage2, Me.TextBox2, True)
-        Me.Button2.Text = "Button 2"
-        Me.Button2.AutoSize = True
-        place(Me.TabPage2, Me.Button2, True)
-        place(Me.TabPage2, Me.dtpFrom, True)
-        Me.Label8.Text = "To"
-        Me.Label8.AutoSize = True
-        place(Me.TabPage2, Me.Label8, False)
-        Me.Label9.Text = "To"
-        Me.Label9.AutoSize = True
-        place(Me.TabPage2, Me.Label9, False)
-        place(Me.TabPage2, Me.dtpTo, True)
-        Me.Label7.Text = "Date Time Picker 1"
-        Me.Label7.AutoSize = True
-        place(Me.TabPage2, Me.Label7, False)
-        place(Me.TabPage2, Me.DateTimePicker1, True)
-        Me.Label5.Text = "Date Time Picker 2"
-        Me.Label5.AutoSize = True
-        place(Me.TabPage2, Me.Label5, False)
-        Me.Button1.Text = "Button 1"
-        Me.Button1.AutoSize = True
-        place(Me.TabPage2, Me.Button1, True)
-        Me.Label10.Text = "Date Time Picker 2"
-        Me.Label10.AutoSize = True
-        place(Me.TabPage2, Me.Label10, False)
-        place(Me.TabPage2, Me.DateTimePicker2, True)
-        Me.Label11.Text = "Balance"
-        Me.Label11.AutoSize = True
-        place(Me.TabPage2, Me.Label11, False)
-        Me.tsbAPV.Text = "APV"
-        Me.tsbAPV.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.ToolStrip4.Items.Add(Me.tsbAPV)
-        Me.tsbPay.Text = "Pay"
-        Me.tsbPay.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.ToolStrip4.Items.Add(Me.tsbPay)
-        Me.Colcheck1.HeaderText = "Colcheck 1"
-        Me.dgvAPV.Columns.Add(Me.Colcheck1)
-        Me.DataGridViewTextBoxColumn15.HeaderText = "Data Grid View Text Box Column 15"
-        Me.dgvAPV.Columns.Add(Me.DataGridViewTextBoxColumn15)
-        Me.DataGridViewTextBoxColumn26.HeaderText = "Data Grid View Text Box Column 26"
-        Me.dgvAPV.Columns.Add(Me.DataGridViewTextBoxColumn26)
-        Me.ToolStrip4.Items.Add(Me.ToolStripSeparator1)
-        Me.ToolStrip4.Items.Add(Me.ToolStripSeparator2)
-        Me.imgIcon.ImageSize = New Size(16, 16)
-        For i As Integer = 0 To 5 : Me.imgIcon.Images.Add(New Bitmap(16, 16)) : Next
-        Me.tsbHelp.Text = "Help"
-        Me.tsbHelp.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.ToolStrip4.Items.Add(Me.tsbHelp)
-        Me.tsbHelp2.Text = "Help 2"
-        Me.tsbHelp2.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.ToolStrip4.Items.Add(Me.tsbHelp2)
-        Me.ColNo.HeaderText = "No"
-        Me.ColNo.DataPropertyName = "no"
-        Me.dgvAPV.Columns.Add(Me.ColNo)
-        Me.Colunitnamethai.HeaderText = "Colunitnamethai"
-        Me.Colunitnamethai.DataPropertyName = "unitnamethai"
-        Me.dgvAPV.Columns.Add(Me.Colunitnamethai)
-        Me.Colunitcode.HeaderText = "Colunitcode"
-        Me.Colunitcode.DataPropertyName = "unitcode"
-        Me.dgvAPV.Columns.Add(Me.Colunitcode)
-        Me.ColAmount.HeaderText = "Amount"
-        Me.ColAmount.DataPropertyName = "amount"
-        Me.dgvAPV.Columns.Add(Me.ColAmount)
-        Me.Colunitnameeng.HeaderText = "Colunitnameeng"
-        Me.Colunitnameeng.DataPropertyName = "unitnameeng"
-        Me.dgvAPV.Columns.Add(Me.Colunitnameeng)
-        Me.Colparentunit.HeaderText = "Colparentunit"
-        Me.Colparentunit.DataPropertyName = "parentunit"
-        Me.dgvAPV.Columns.Add(Me.Colparentunit)
-        Me.ColBUDGETID.HeaderText = "BUDGETID"
-        Me.ColBUDGETID.DataPropertyName = "budgetid"
-        Me.dgvAPV.Columns.Add(Me.ColBUDGETID)
-        Me.Colstartdate.HeaderText = "Colstartdate"
-        Me.Colstartdate.DataPropertyName = "startdate"
-        Me.dgvAPV.Columns.Add(Me.Colstartdate)
-        Me.Colenddate.HeaderText = "Colenddate"
-        Me.Colenddate.DataPropertyName = "enddate"
-        Me.dgvAPV.Columns.Add(Me.Colenddate)
-        Me.Colbalance.HeaderText = "Colbalance"
-        Me.Colbalance.DataPropertyName = "balance"
-        Me.dgvAPV.Columns.Add(Me.Colbalance)
-        Me.Collastupdate.HeaderText = "Collastupdate"
-        Me.Collastupdate.DataPropertyName = "lastupdate"
-        Me.dgvAPV.Columns.Add(Me.Collastupdate)
-        Me.Colyear.HeaderText = "Colyear"
-        Me.Colyear.DataPropertyName = "year"
-        Me.dgvAPV.Columns.Add(Me.Colyear)
-        Me.Colstatus.HeaderText = "Colstatus"
-        Me.Colstatus.DataPropertyName = "status"
-        Me.dgvAPV.Columns.Add(Me.Colstatus)
-        Me.Colcode.HeaderText = "Colcode"
-        Me.Colcode.DataPropertyName = "code"
-        Me.dgvAPV.Columns.Add(Me.Colcode)
-        Me.Coluserid.HeaderText = "Coluserid"
-        Me.Coluserid.DataPropertyName = "userid"
-        Me.dgvAPV.Columns.Add(Me.Coluserid)
-        Me.Colresponsibilityunit.HeaderText = "Colresponsibilityunit"
-        Me.Colresponsibilityunit.DataPropertyName = "responsibilityunit"
-        Me.dgvAPV.Columns.Add(Me.Colresponsibilityunit)
-        Me.Colunitid.HeaderText = "Colunitid"
-        Me.Colunitid.DataPropertyName = "unitid"
-        Me.dgvAPV.Columns.Add(Me.Colunitid)
-        Me.Collendflag.HeaderText = "Collendflag"
-        Me.Collendflag.DataPropertyName = "lendflag"
-        Me.dgvAPV.Columns.Add(Me.Collendflag)
-        Me.Coltransferflag.HeaderText = "Coltransferflag"
-        Me.Coltransferflag.DataPropertyName = "transferflag"
-        Me.dgvAPV.Columns.Add(Me.Coltransferflag)
-        Me.trvNote.Size = New Size(300, 360)
-        place(Me.TabPage2, Me.trvNote, True)
-        Me.Label12.Text = "Balance"
-        Me.Label12.AutoSize = True
-        place(Me.TabPage2, Me.Label12, False)
-        Me.DataGridViewImageColumn1.HeaderText = "Data Grid View Image Column 1"
-        Me.dgvAPV.Columns.Add(Me.DataGridViewImageColumn1)
-        Me.DataGridViewImageColumn2.HeaderText = "Data Grid View Image Column 2"
-        Me.dgvAPV.Columns.Add(Me.DataGridViewImageColumn2)
-        Me.Label4.Text = "Balance"
-        Me.Label4.AutoSize = True
-        place(Me.TabPage2, Me.Label4, False)
-        Me.lblAmount.Text = "Amount"
-        Me.lblAmount.AutoSize = True
-        place(Me.TabPage2, Me.lblAmount, False)
-        Me.txtBalance.Width = 220
-        place(Me.TabPage2, Me.txtBalance, True)
-        Me.txtAmount.Width = 220
-        place(Me.TabPage2, Me.txtAmount, True)
-        Me.lblBalance.Text = "Balance"
-        Me.lblBalance.AutoSize = True
-        place(Me.TabPage2, Me.lblBalance, False)
-        Me.Label1.Text = "Approver"
-        Me.Label1.AutoSize = True
-        place(Me.TabPage2, Me.Label1, False)
-        Me.lblApprover.Text = "Approver"
-        Me.lblApprover.AutoSize = True
-        place(Me.TabPage2, Me.lblApprover, False)
-        Me.txtApprover.Width = 220
-        place(Me.TabPage2, Me.txtApprover, True)
-        Me.txtBalanceTemp.Width = 220
-        place(Me.TabPage2, Me.txtBalanceTemp, True)
-        Me.Label3.Text = "Search 1"
-        Me.Label3.AutoSize = True
-        place(Me.TabPage2, Me.Label3, False)
-        Me.Label13.Text = "Search 1"
-        Me.Label13.AutoSize = True
-        place(Me.TabPage2, Me.Label13, False)
-        Me.btnSearch.Text = "Search"
-        Me.btnSearch.AutoSize = True
-        place(Me.TabPage2, Me.btnSearch, True)
-        Me.txtSearch1.Width = 220
-        place(Me.TabPage2, Me.txtSearch1, True)
-        Me.txtSearch2.Width = 220
-        place(Me.TabPage2, Me.txtSearch2, True)
-        Me.Colborid.HeaderText = "Colborid"
-        Me.Colborid.DataPropertyName = "borid"
-        Me.dgvAPV.Columns.Add(Me.Colborid)
-        Me.DataGridViewTextBoxColumn16.HeaderText = "Data Grid View Text Box Column 16"
-        Me.dgvAPV.Columns.Add(Me.DataGridViewTextBoxColumn16)
-        Me.DataGridViewTextBoxColumn17.HeaderText = "Data Grid View Text Box Column 17"
-        Me.dgvAPV.Columns.Add(Me.DataGridViewTextBoxColumn17)
-        Me.Colboramount.HeaderText = "Colboramount"
-        Me.Colboramount.DataPropertyName = "boramount"
-        Me.dgvAPV.Columns.Add(Me.Colboramount)
-        Me.Colborrower.HeaderText = "Colborrower"
-        Me.Colborrower.DataPropertyName = "borrower"
-        Me.dgvAPV.Columns.Add(Me.Colborrower)
-        Me.Collender.HeaderText = "Collender"
-        Me.Collender.DataPropertyName = "lender"
-        Me.dgvAPV.Columns.Add(Me.Collender)
-        Me.Colborstatus.HeaderText = "Colborstatus"
-        Me.Colborstatus.DataPropertyName = "borstatus"
-        Me.dgvAPV.Columns.Add(Me.Colborstatus)
-        Me.Colbortype.HeaderText = "Colbortype"
-        Me.Colbortype.DataPropertyName = "bortype"
-        Me.dgvAPV.Columns.Add(Me.Colbortype)
-        Me.Coluborrower.HeaderText = "Coluborrower"
-        Me.Coluborrower.DataPropertyName = "uborrower"
-        Me.dgvAPV.Columns.Add(Me.Coluborrower)
-        Me.Colulender.HeaderText = "Colulender"
-        Me.Colulender.DataPropertyName = "ulender"
-        Me.dgvAPV.Columns.Add(Me.Colulender)
-        Me.Colpayflag2.HeaderText = "Colpayflag 2"
-        Me.Colpayflag2.DataPropertyName = "payflag2"
-        Me.dgvAPV.Columns.Add(Me.Colpayflag2)
-        Me.Colbstatus.HeaderText = "Colbstatus"
-        Me.Colbstatus.DataPropertyName = "bstatus"
-        Me.dgvAPV.Columns.Add(Me.Colbstatus)
-        Me.Colborcode.HeaderText = "Colborcode"
-        Me.dgvAPV.Columns.Add(Me.Colborcode)
-        Me.Label15.Text = "Patron"
-        Me.Label15.AutoSize = True
-        place(Me.TabPage2, Me.Label15, False)
-        Me.txtPatron.Width = 220
-        place(Me.TabPage2, Me.txtPatron, True)
-        place(Me.TabPage2, Me.dtpStart, True)
-        Me.txtYear.Width = 220
-        place(Me.TabPage2, Me.txtYear, True)
-        Me.lblPath.Text = "Path"
-        Me.lblPath.AutoSize = True
-        place(Me.TabPage2, Me.lblPath, False)
-        Me.lblEndDate.Text = "End Date"
-        Me.lblEndDate.AutoSize = True
-        place(Me.TabPage2, Me.lblEndDate, False)
-        place(Me.TabPage2, Me.dtpEnd, True)
-        Me.lblYear.Text = "Year"
-        Me.lblYear.AutoSize = True
-        place(Me.TabPage2, Me.lblYear, False)
-        Me.Label16.Text = "Use Flag"
-        Me.Label16.AutoSize = True
-        place(Me.TabPage2, Me.Label16, False)
-        Me.ckbUseFlag.Text = "Use Flag"
-        Me.ckbUseFlag.AutoSize = True
-        place(Me.TabPage2, Me.ckbUseFlag, True)
-        Me.lblStartDate.Text = "Start Date"
-        Me.lblStartDate.AutoSize = True
-        place(Me.TabPage2, Me.lblStartDate, False)
-        Me.Label17.Text = "Code"
-        Me.Label17.AutoSize = True
-        place(Me.TabPage2, Me.Label17, False)
-        Me.lblNameTh.Text = "Name Th"
-        Me.lblNameTh.AutoSize = True
-        place(Me.TabPage2, Me.lblNameTh, False)
-        Me.lblNameEng.Text = "Name Eng"
-        Me.lblNameEng.AutoSize = True
-        place(Me.TabPage2, Me.lblNameEng, False)
-        Me.txtCode.Width = 220
-        place(Me.TabPage2, Me.txtCode, True)
-        Me.txtNameENG.Width = 220
-        place(Me.TabPage2, Me.txtNameENG, True)
-        Me.txtNameTH.Width = 220
-        place(Me.TabPage2, Me.txtNameTH, True)
-        Me.lblCode.Text = "Code"
-        Me.lblCode.AutoSize = True
-        place(Me.TabPage2, Me.lblCode, False)
-        place(Me.TabPage2, Me.dtpLastuse, True)
-        Me.lblMoney.Text = "Money"
-        Me.lblMoney.AutoSize = True
-        place(Me.TabPage2, Me.lblMoney, False)
-        Me.btnSearchPatron.Text = "Search Patron"
-        Me.btnSearchPatron.AutoSize = True
-        place(Me.TabPage2, Me.btnSearchPatron, True)
-        Me.Label14.Text = "Transfer"
-        Me.Label14.AutoSize = True
-        place(Me.TabPage2, Me.Label14, False)
-        Me.lblLend.Text = "Lend"
-        Me.lblLend.AutoSize = True
-        place(Me.TabPage2, Me.lblLend, False)
-        Me.ckbTransfer.Text = "Transfer"
-        Me.ckbTransfer.AutoSize = True
-        place(Me.TabPage2, Me.ckbTransfer, True)
-        Me.btnSearchPatron2.Text = "Search Patron 2"
-        Me.btnSearchPatron2.AutoSize = True
-        place(Me.TabPage2, Me.btnSearchPatron2, True)
-        Me.ColTcheck.HeaderText = "Tcheck"
+        Me.TabPage5.Text = "โอนงบประมาณ"
+        Me.TabPage1.Text = "ยืมงบประมาณ"
+        Me.TabPage2.Text = "อนุมัติการยืม"
+        Me.TabControl1.TabPages.AddRange({Me.TabPage5, Me.TabPage1, Me.TabPage2, Me.TabPage3})
+        Dim page As Action(Of TabPage, ToolStrip, ToolStripItem(), Panel, Control(), DataGridView) =
+            Sub(tab, strip, items, search, searchControls, grid)
+                strip.Dock = DockStyle.Top
+                strip.GripStyle = ToolStripGripStyle.Hidden
+                For Each i In items
+                    If TypeOf i Is ToolStripButton Then i.DisplayStyle = ToolStripItemDisplayStyle.Text
+                    strip.Items.Add(i)
+                Next
+                grid.Dock = DockStyle.Fill
+                grid.AllowUserToAddRows = False
+                grid.RowHeadersVisible = False
+                grid.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+                tab.Controls.Add(grid)
+                If search IsNot Nothing Then
+                    Dim flow As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .WrapContents = False}
+                    flow.Controls.AddRange(searchControls)
+                    search.Dock = DockStyle.Top
+                    search.Height = 34
+                    search.Visible = False
+                    search.Controls.Add(flow)
+                    tab.Controls.Add(search)
+                End If
+                tab.Controls.Add(strip)
+            End Sub
+        Me.tsbSearch.Text = "ค้นหา"
+        Me.tsbNewTransfer.Text = "โอนงบประมาณ"
+        Me.tsbPrint.Text = "พิมพ์"
+        Me.tsbHelp.Text = "คำอธิบาย"
+        Me.Label7.Text = "ตั้งแต่วันที่"
+        Me.Label8.Text = "ถึง"
+        Me.btnSearch.Text = "ค้นหา"
+        For Each l In {Me.Label7, Me.Label8, Me.Label5, Me.Label9}
+            l.AutoSize = True
+            l.Anchor = AnchorStyles.Left
+        Next
+        page(Me.TabPage5, Me.ToolStrip1, {Me.tsbNewTransfer, Me.tsbSearch, Me.tsbPrint, Me.tsbHelp}, Me.pnlSearch,
+             {Me.Label7, Me.dtpFrom, Me.Label8, Me.dtpTo, Me.txtSearch1, Me.btnSearch}, Me.dgvBudget)
+        Me.ToolStripButton1.Text = "ค้นหา"
+        Me.tsbNewLend.Text = "ยืมงบประมาณ"
+        Me.ToolStripButton3.Text = "พิมพ์"
+        Me.tsbPay.Text = "ชำระคืน"
+        Me.tsbHelp2.Text = "คำอธิบาย"
+        Me.Label5.Text = "ตั้งแต่วันที่"
+        Me.Label9.Text = "ถึง"
+        Me.Button1.Text = "ค้นหา"
+        page(Me.TabPage1, Me.ToolStrip3, {Me.tsbNewLend, Me.ToolStripButton1, Me.ToolStripButton3, Me.tsbPay, Me.tsbHelp2}, Me.pnlSearch2,
+             {Me.Label5, Me.DateTimePicker1, Me.Label9, Me.DateTimePicker2, Me.txtSearch2, Me.Button1}, Me.dgvLend)
+        Me.tsbAPV.Text = "อนุมัติ"
+        page(Me.TabPage2, Me.ToolStrip4, {Me.tsbAPV}, Nothing, Nothing, Me.dgvAPV)
+        Me.Panel3.Dock = DockStyle.Fill
+        Me.Panel3.Controls.Add(Me.TabControl1)
+        Me.Panel3.Controls.Add(pnlTop)
+        ' Grid columns, in the index order the handlers read (check box, running number, data, file
+        ' icon); a column that binds a query field names it.
+        Dim c_dgvSubbudget_0 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "ColSubNo"}
+        c_dgvSubbudget_0.HeaderText = "ลำดับ"
+        Me.dgvSubbudget.Columns.Add(c_dgvSubbudget_0)
+        Dim c_dgvSubbudget_1 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "ColSubunitnamethai"}
+        c_dgvSubbudget_1.DataPropertyName = "unitnamethai"
+        c_dgvSubbudget_1.HeaderText = "หน่วยงาน"
+        Me.dgvSubbudget.Columns.Add(c_dgvSubbudget_1)
+        Dim c_dgvSubbudget_2 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "ColSubunitcode"}
+        c_dgvSubbudget_2.DataPropertyName = "unitcode"
+        c_dgvSubbudget_2.HeaderText = "รหัส"
+        Me.dgvSubbudget.Columns.Add(c_dgvSubbudget_2)
+        Dim c_dgvSubbudget_3 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "ColSubamount"}
+        c_dgvSubbudget_3.DataPropertyName = "amount"
+        c_dgvSubbudget_3.HeaderText = "งบประมาณ"
+        Me.dgvSubbudget.Columns.Add(c_dgvSubbudget_3)
+        Dim c_dgvSubbudget_4 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "ColSubbalance"}
+        c_dgvSubbudget_4.DataPropertyName = "balance"
+        c_dgvSubbudget_4.HeaderText = "คงเหลือ"
+        Me.dgvSubbudget.Columns.Add(c_dgvSubbudget_4)
+        Me.dgvSubbudget.AutoGenerateColumns = False
+        Me.ColTcheck.HeaderText = ""
+        Me.ColTcheck.Width = 30
+        Me.ColTcheck.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
         Me.dgvBudget.Columns.Add(Me.ColTcheck)
-        Me.ColNo2.HeaderText = "No 2"
-        Me.ColNo2.DataPropertyName = "no2"
-        Me.dgvAPV.Columns.Add(Me.ColNo2)
-        Me.ColDOC.HeaderText = "DOC"
-        Me.ColDOC.DataPropertyName = "doc"
+        Me.ColNo2.HeaderText = "ลำดับ"
+        Me.dgvBudget.Columns.Add(Me.ColNo2)
+        Me.ColDOC.HeaderText = "เลขที่เอกสาร"
         Me.dgvBudget.Columns.Add(Me.ColDOC)
-        Me.Colactdate.HeaderText = "Colactdate"
-        Me.Colactdate.DataPropertyName = "actdate"
-        Me.dgvAPV.Columns.Add(Me.Colactdate)
-        Me.Colbalancestart.HeaderText = "Colbalancestart"
-        Me.Colbalancestart.DataPropertyName = "balancestart"
-        Me.dgvAPV.Columns.Add(Me.Colbalancestart)
-        Me.Colnote.HeaderText = "Colnote"
-        Me.Colnote.DataPropertyName = "note"
-        Me.dgvAPV.Columns.Add(Me.Colnote)
-        Me.Colrealamount.HeaderText = "Colrealamount"
-        Me.Colrealamount.DataPropertyName = "realamount"
-        Me.dgvAPV.Columns.Add(Me.Colrealamount)
-        Me.Colrealbalance.HeaderText = "Colrealbalance"
-        Me.Colrealbalance.DataPropertyName = "realbalance"
-        Me.dgvAPV.Columns.Add(Me.Colrealbalance)
-        Me.Coltempamount.HeaderText = "Coltempamount"
-        Me.Coltempamount.DataPropertyName = "tempamount"
-        Me.dgvAPV.Columns.Add(Me.Coltempamount)
-        Me.Coltempbalance.HeaderText = "Coltempbalance"
-        Me.Coltempbalance.DataPropertyName = "tempbalance"
-        Me.dgvAPV.Columns.Add(Me.Coltempbalance)
-        Me.Colfiledoc1.HeaderText = "Colfiledoc 1"
-        Me.Colfiledoc1.DataPropertyName = "filedoc1"
+        Me.Colactdate.HeaderText = "วันที่"
+        Me.dgvBudget.Columns.Add(Me.Colactdate)
+        Me.Colbalancestart.HeaderText = "ยอดตั้งต้น"
+        Me.dgvBudget.Columns.Add(Me.Colbalancestart)
+        Me.Colnote.HeaderText = "หมายเหตุ"
+        Me.dgvBudget.Columns.Add(Me.Colnote)
+        Me.Colrealamount.HeaderText = "จำนวนเงิน"
+        Me.dgvBudget.Columns.Add(Me.Colrealamount)
+        Me.Colrealbalance.HeaderText = "คงเหลือ"
+        Me.dgvBudget.Columns.Add(Me.Colrealbalance)
+        Me.Coltempamount.HeaderText = "จำนวนเงิน (จอง)"
+        Me.dgvBudget.Columns.Add(Me.Coltempamount)
+        Me.Coltempbalance.HeaderText = "คงเหลือ (จอง)"
+        Me.dgvBudget.Columns.Add(Me.Coltempbalance)
+        Me.Colfiledoc1.HeaderText = ""
+        Me.Colfiledoc1.Visible = False
         Me.dgvBudget.Columns.Add(Me.Colfiledoc1)
-        Me.Colfile1.HeaderText = "Colfile 1"
+        Me.Colfile1.Image = My.Resources.GridEdit16
+        Me.Colfile1.Width = 30
+        Me.Colfile1.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.Colfile1.HeaderText = ""
         Me.dgvBudget.Columns.Add(Me.Colfile1)
-        Me.ColBcheck.HeaderText = "Bcheck"
+        Me.ColBcheck.HeaderText = ""
+        Me.ColBcheck.Width = 30
+        Me.ColBcheck.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
         Me.dgvLend.Columns.Add(Me.ColBcheck)
-        Me.DataGridViewTextBoxColumn3.HeaderText = "Data Grid View Text Box Column 3"
-        Me.dgvAPV.Columns.Add(Me.DataGridViewTextBoxColumn3)
-        Me.ColDOC2.HeaderText = "DOC2"
-        Me.ColDOC2.DataPropertyName = "doc2"
+        Me.DataGridViewTextBoxColumn3.HeaderText = "ลำดับ"
+        Me.dgvLend.Columns.Add(Me.DataGridViewTextBoxColumn3)
+        Me.ColDOC2.HeaderText = "เลขที่เอกสาร"
         Me.dgvLend.Columns.Add(Me.ColDOC2)
-        Me.DataGridViewTextBoxColumn4.HeaderText = "Data Grid View Text Box Column 4"
-        Me.dgvAPV.Columns.Add(Me.DataGridViewTextBoxColumn4)
-        Me.Colbalancestart2.HeaderText = "Colbalancestart 2"
-        Me.Colbalancestart2.DataPropertyName = "balancestart2"
-        Me.dgvAPV.Columns.Add(Me.Colbalancestart2)
-        Me.DataGridViewTextBoxColumn9.HeaderText = "Data Grid View Text Box Column 9"
-        Me.dgvAPV.Columns.Add(Me.DataGridViewTextBoxColumn9)
-        Me.collendamount.HeaderText = "collendamount"
-        Me.collendamount.DataPropertyName = "lendamount"
+        Me.DataGridViewTextBoxColumn4.HeaderText = "วันที่"
+        Me.dgvLend.Columns.Add(Me.DataGridViewTextBoxColumn4)
+        Me.Colbalancestart2.HeaderText = "ยอดตั้งต้น"
+        Me.dgvLend.Columns.Add(Me.Colbalancestart2)
+        Me.DataGridViewTextBoxColumn9.HeaderText = "หมายเหตุ"
+        Me.dgvLend.Columns.Add(Me.DataGridViewTextBoxColumn9)
+        Me.collendamount.HeaderText = "จำนวนเงิน"
         Me.dgvLend.Columns.Add(Me.collendamount)
-        Me.DataGridViewTextBoxColumn11.HeaderText = "Data Grid View Text Box Column 11"
-        Me.dgvAPV.Columns.Add(Me.DataGridViewTextBoxColumn11)
-        Me.DataGridViewTextBoxColumn12.HeaderText = "Data Grid View Text Box Column 12"
-        Me.dgvAPV.Columns.Add(Me.DataGridViewTextBoxColumn12)
-        Me.DataGridViewTextBoxColumn13.HeaderText = "Data Grid View Text Box Column 13"
-        Me.dgvAPV.Columns.Add(Me.DataGridViewTextBoxColumn13)
-        Me.Colpayflag.HeaderText = "Colpayflag"
-        Me.Colpayflag.DataPropertyName = "payflag"
-        Me.dgvAPV.Columns.Add(Me.Colpayflag)
-        Me.ColTSTYPEID.HeaderText = "TSTYPEID"
-        Me.ColTSTYPEID.DataPropertyName = "tstypeid"
+        Me.DataGridViewTextBoxColumn11.HeaderText = "คงเหลือ"
+        Me.dgvLend.Columns.Add(Me.DataGridViewTextBoxColumn11)
+        Me.DataGridViewTextBoxColumn12.HeaderText = "จำนวนเงิน (จอง)"
+        Me.dgvLend.Columns.Add(Me.DataGridViewTextBoxColumn12)
+        Me.DataGridViewTextBoxColumn13.HeaderText = "คงเหลือ (จอง)"
+        Me.dgvLend.Columns.Add(Me.DataGridViewTextBoxColumn13)
+        Me.Colpayflag.HeaderText = "สถานะการคืน"
+        Me.Colpayflag.Visible = False
+        Me.dgvLend.Columns.Add(Me.Colpayflag)
+        Me.ColTSTYPEID.HeaderText = ""
+        Me.ColTSTYPEID.Visible = False
         Me.dgvLend.Columns.Add(Me.ColTSTYPEID)
-        Me.Colfiledoc2.HeaderText = "Colfiledoc 2"
-        Me.Colfiledoc2.DataPropertyName = "filedoc2"
+        Me.Colfiledoc2.HeaderText = ""
+        Me.Colfiledoc2.Visible = False
         Me.dgvLend.Columns.Add(Me.Colfiledoc2)
-        Me.Colfile2.HeaderText = "Colfile 2"
+        Me.Colfile2.Image = My.Resources.GridEdit16
+        Me.Colfile2.Width = 30
+        Me.Colfile2.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.Colfile2.HeaderText = ""
         Me.dgvLend.Columns.Add(Me.Colfile2)
-        pnlBackground.Controls.Add(Me.TabControl1)
+        Dim c_dgvAPV_0 As New System.Windows.Forms.DataGridViewCheckBoxColumn With {.Name = "ColAPVcheck"}
+        c_dgvAPV_0.HeaderText = ""
+        c_dgvAPV_0.Width = 30
+        c_dgvAPV_0.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        Me.dgvAPV.Columns.Add(c_dgvAPV_0)
+        Dim c_dgvAPV_1 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "ColAPVNo"}
+        c_dgvAPV_1.HeaderText = "ลำดับ"
+        Me.dgvAPV.Columns.Add(c_dgvAPV_1)
+        Dim c_dgvAPV_2 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Colborcode"}
+        c_dgvAPV_2.DataPropertyName = "borcode"
+        c_dgvAPV_2.HeaderText = "เลขที่"
+        Me.dgvAPV.Columns.Add(c_dgvAPV_2)
+        Dim c_dgvAPV_3 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Coluborrower"}
+        c_dgvAPV_3.DataPropertyName = "uborrower"
+        c_dgvAPV_3.HeaderText = "ผู้ยืม"
+        Me.dgvAPV.Columns.Add(c_dgvAPV_3)
+        Dim c_dgvAPV_4 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Colulender"}
+        c_dgvAPV_4.DataPropertyName = "ulender"
+        c_dgvAPV_4.HeaderText = "ผู้ให้ยืม"
+        Me.dgvAPV.Columns.Add(c_dgvAPV_4)
+        Dim c_dgvAPV_5 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Colboramount"}
+        c_dgvAPV_5.DataPropertyName = "boramount"
+        c_dgvAPV_5.HeaderText = "จำนวนเงิน"
+        Me.dgvAPV.Columns.Add(c_dgvAPV_5)
+        Dim c_dgvAPV_6 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Colbordate"}
+        c_dgvAPV_6.DataPropertyName = "bordate"
+        c_dgvAPV_6.HeaderText = "วันที่"
+        Me.dgvAPV.Columns.Add(c_dgvAPV_6)
+        Dim c_dgvAPV_7 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Colstatus"}
+        c_dgvAPV_7.DataPropertyName = "status"
+        c_dgvAPV_7.HeaderText = "สถานะ"
+        Me.dgvAPV.Columns.Add(c_dgvAPV_7)
+        Dim c_dgvAPV_8 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Colborrower"}
+        c_dgvAPV_8.DataPropertyName = "borrower"
+        c_dgvAPV_8.HeaderText = ""
+        c_dgvAPV_8.Visible = False
+        Me.dgvAPV.Columns.Add(c_dgvAPV_8)
+        Dim c_dgvAPV_9 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Collender"}
+        c_dgvAPV_9.DataPropertyName = "lender"
+        c_dgvAPV_9.HeaderText = ""
+        c_dgvAPV_9.Visible = False
+        Me.dgvAPV.Columns.Add(c_dgvAPV_9)
+        Dim c_dgvAPV_10 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Colborid"}
+        c_dgvAPV_10.DataPropertyName = "borid"
+        c_dgvAPV_10.HeaderText = ""
+        c_dgvAPV_10.Visible = False
+        Me.dgvAPV.Columns.Add(c_dgvAPV_10)
+        Dim c_dgvAPV_11 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Colbortype"}
+        c_dgvAPV_11.DataPropertyName = "bortype"
+        c_dgvAPV_11.HeaderText = ""
+        c_dgvAPV_11.Visible = False
+        Me.dgvAPV.Columns.Add(c_dgvAPV_11)
+        Dim c_dgvAPV_12 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Colbortime"}
+        c_dgvAPV_12.DataPropertyName = "bortime"
+        c_dgvAPV_12.HeaderText = ""
+        c_dgvAPV_12.Visible = False
+        Me.dgvAPV.Columns.Add(c_dgvAPV_12)
+        Dim c_dgvAPV_13 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Colofficerid"}
+        c_dgvAPV_13.DataPropertyName = "officerid"
+        c_dgvAPV_13.HeaderText = ""
+        c_dgvAPV_13.Visible = False
+        Me.dgvAPV.Columns.Add(c_dgvAPV_13)
+        Dim c_dgvAPV_14 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Colborstatus"}
+        c_dgvAPV_14.DataPropertyName = "borstatus"
+        c_dgvAPV_14.HeaderText = ""
+        c_dgvAPV_14.Visible = False
+        Me.dgvAPV.Columns.Add(c_dgvAPV_14)
+        Dim c_dgvAPV_15 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "Colpayflag"}
+        c_dgvAPV_15.DataPropertyName = "payflag"
+        c_dgvAPV_15.HeaderText = ""
+        c_dgvAPV_15.Visible = False
+        Me.dgvAPV.Columns.Add(c_dgvAPV_15)
+        Me.dgvAPV.AutoGenerateColumns = False
+        pnlBackground.Controls.Add(Me.Panel3)
         pnlBackground.Controls.Add(pnlLeft)
         Me.ClientSize = New Size(1100, 700)
     End Sub

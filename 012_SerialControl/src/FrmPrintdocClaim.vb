@@ -204,7 +204,7 @@ Public Class FrmPrintdocClaim
     End Sub
 
     Private Sub BtnClose_Click(sender As System.Object, e As System.EventArgs) Handles BtnClose.Click
-        Closeform()
+        Me.Close()
     End Sub
 
     Private Sub FrmPrintdocClaim_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed

@@ -105,8 +105,8 @@ Public Class FileOperator
         If recs Is Nothing Then Return If(db.GetError <> "", db.GetError, "No review file " & rvfid)
         head.TableName = "lib_crlreviewfile"
         recs.TableName = "lib_crlreviewfilerec"
-        ds.Tables.Add(head)
-        ds.Tables.Add(recs)
+        ds.Tables.Add(head.Copy)
+        ds.Tables.Add(recs.Copy)
         Dim tmp As String = IO.Path.GetTempFileName()
         Try
             ds.WriteXml(tmp, XmlWriteMode.WriteSchema)

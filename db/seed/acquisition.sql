@@ -82,8 +82,9 @@ insert into lib_acqvendor (vdid, vdcode, vdnameth, vdnameeng, vdaddrth, vdprovin
  (3, 'V0003', 'มูลนิธิส่งเสริมการอ่าน', 'Reading Foundation', '99 ถนนราชดำเนิน เขตพระนคร', '10', 'ไทย', '10200', '02-222-0000', '', 'info@reading.local', '', 'คุณวิชัย ให้ทาน', 'THB', '25690101', 0, 0, 0, 1, 0, 0, 1),
  (4, 'V0004', 'บริษัท ฐานข้อมูลวิชาการ จำกัด', 'Academic Databases Co., Ltd.', '88 ถนนสีลม เขตบางรัก', '10', 'ไทย', '10500', '02-233-1111', '', 'edb@academicdb.local', 'http://academicdb.local', 'คุณปรีชา ข้อมูล', 'THB', '25690101', 1, 0, 0, 0, 1, 0, 1);
 
--- The classic budget (suggestions to orders): year 2569 open, one unit with its approver.
-insert into lib_acqbudget (budgetid, year, code, status, amount, balance, startdate, enddate, lastupdate) values (1, '2569', 'BG2569', 1, 500000, 500000, '25681001', '25690930', '25681001');
+-- The classic budget (suggestions to orders): fiscal year 2570 open (its orders may be charged
+-- until lastusedate), one unit with its approver.
+insert into lib_acqbudget (budgetid, year, code, status, amount, balance, startdate, enddate, lastupdate, lastusedate, lasttransacdate) values (1, '2570', 'BG2570', 1, 500000, 500000, '25691001', '25700930', '25691001', '25700930', '25700930');
 insert into lib_acqunit (unitid, unitcode, unitnamethai, unitnameeng, parentunit, unitlevel) values (1, 'LIB', 'ห้องสมุดกลาง', 'Central Library', 0, 1), (2, 'SCI', 'คณะวิทยาศาสตร์', 'Faculty of Science', 1, 2);
 insert into lib_acqunitpolicy (upid, budgetid, unitid, amount, balance, balancetemp, officerid, userid, status, parentup, rootparent, lendflag, transferflag) values
  (1, 1, 1, 400000, 400000, 400000, 1, 1, 1, 0, 1, 0, 0),
@@ -240,3 +241,23 @@ insert into lib_ptuser (userid, memberid, barcode, usercode, pttypeid, locationi
   union all select 2002, 2002, 'P2002', 'P2002', 1, 1, 1, 0, 0, '25600101', '25991231', 0, 0 from dual
   union all select 2000, 1, 'S0001', 'S0001', 1, 1, 1, 0, 0, '25600101', '25991231', 0, 0 from dual;
 insert into lib_acqlocationresp (locationid, officerid) values (1, 1);
+
+-- Suggestions patrons confirmed on the web (status 1), waiting in FrmSuggestion, and one new one
+-- (status 0) not yet confirmed.
+insert into lib_acqsuggestion (sgid, sgtitle, sgauthor, sgisbn, sgpublisher, sgyear, sgedition, sgquantity, sgprice, sgnetprice, sgreason, sgdate, sgtime, sgstatus, confirmflag, sgrepeatflag, suggestuserid, locationid, mattypeid, mediatype, langcode, prioid, upid, unit) values
+ (1, 'การจัดการห้องสมุดยุคดิจิทัล', 'สมศักดิ์ วงศ์ใหญ่', '9786160000017', 2, '2566', '1', 2, 350, 350, 'ใช้ประกอบการสอนวิชาการจัดการสารสนเทศ', '25691201', '100000', 1, 1, 0, 2001, 1, 1, 0, 'tha', 2, 1, 'เล่ม'),
+ (2, 'Data Science for Librarians', 'Yunfei Du', '9781440871214', 2, '2020', '2', 1, 1500, 1500, 'Course reading', '25691202', '110000', 1, 1, 0, 2002, 1, 1, 0, 'eng', 3, 1, 'copy'),
+ (3, 'ประวัติศาสตร์การพิมพ์ไทย', 'วิมล พงศ์พิพัฒน์', '9786160000024', 2, '2565', '3', 1, 280, 280, 'เพิ่มเติมหมวดประวัติศาสตร์', '25691203', '120000', 1, 1, 0, 2001, 1, 1, 0, 'tha', 3, 1, 'เล่ม'),
+ (4, 'Metadata Basics', 'Marcia Zeng', '9780815397595', 2, '2022', '1', 1, 2100, 2100, 'Reference', '25691210', '090000', 0, 0, 0, 2002, 1, 1, 0, 'eng', 3, 1, 'copy'),
+ (5, 'การอนุรักษ์เอกสารโบราณ', 'ประพันธ์ ศรีสุข', '9786160000031', 2, '2567', '1', 3, 420, 420, 'สำหรับงานจดหมายเหตุ', '25691204', '130000', 1, 1, 0, 2001, 1, 1, 0, 'tha', 2, 1, 'เล่ม'),
+ (6, 'Information Retrieval', 'Christopher Manning', '9780521865715', 2, '2008', '1', 1, 1800, 1800, 'Course reading', '25691205', '140000', 1, 1, 0, 2002, 1, 1, 0, 'eng', 3, 2, 'copy'),
+ (7, 'คู่มือการทำรายการทรัพยากรสารสนเทศ', 'นันทา วิทวุฒิศักดิ์', '9786160000048', 2, '2564', '2', 2, 300, 300, 'ใช้ในงานวิเคราะห์หมวดหมู่', '25691206', '150000', 1, 1, 0, 2001, 1, 1, 0, 'tha', 3, 1, 'เล่ม'),
+ (8, 'Digital Preservation', 'Adrian Brown', '9781856047555', 2, '2013', '1', 1, 2400, 2400, 'Reference', '25691207', '160000', 1, 1, 0, 2002, 1, 1, 0, 'eng', 3, 1, 'copy');
+
+-- A title the library already holds (the program's own id forms b######## and i########, which
+-- the acquisition and cataloguing code count on when they number the next record and item): the
+-- third suggestion repeats it, and the duplicate checks find it by title and ISBN.
+insert into lib_bibinfo (bibid, title, author, lang, bibstatusid, mattypeid, publisher, pubbeyear, edition) values ('b00000100', 'ประวัติศาสตร์การพิมพ์ไทย', 'วิมล พงศ์พิพัฒน์', 'tha', 1, 1, 'สำนักพิมพ์มหาวิทยาลัย', 2565, '3');
+insert into lib_bibleader (bibid, leader) values ('b00000100', '00000nam a2200000 a 4500');
+insert into lib_bibisbn (bibid, isbnissn, normalisbnissn, tagid) values ('b00000100', '9786160000024', '9786160000024', '020');
+insert into lib_item (itemid, barcode, bibid, callno, itemclassid, collectionid, itemstatusid, locationid, currentlocationid, controlstatus, price, copy, cirperiodflag, countcheckout, entrydate) values ('i00000100', 'ACQ0001', 'b00000100', 'Z186.T5 ว64', 1, '1', 1, 1, 1, 1, 280, 1, 0, 0, '25660101');

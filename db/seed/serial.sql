@@ -123,9 +123,16 @@ insert into lib_initemplate (type, subtype, tagid, indicator1, indicator2, subfi
  ('2', '201', '008', '', '', '##', '1'),
  ('2', '201', '853', '2', '0', '$81 $av. $bno. $u12 $vr $i(year) $j(month) $wm', '1');
 insert into lib_acqvendor (vdid, vdcode, vdnameth, vdnameeng, vdname, vdmail, vdcontactlang, vendorflag, status) values
- (1, 'V001', 'บริษัท วารสารไทย จำกัด', 'Thai Journals Co., Ltd.', 'บริษัท วารสารไทย จำกัด', 'orders@thaijournals.example', 'tha', 1, 1);
-insert into lib_srlbindingvendor (bvdid, bvdname, bvdaddr, bvdtel, bvdemail, bvdcontactname) values
- ('1', 'ร้านเย็บเล่มสยาม', 'กรุงเทพมหานคร', '02-111-2222', 'bind@siam.example', 'คุณสมชาย');
+ (5, 'V005', 'บริษัท วารสารไทย จำกัด', 'Thai Journals Co., Ltd.', 'บริษัท วารสารไทย จำกัด', 'orders@thaijournals.example', 'tha', 1, 1);
+-- Where a copy came from, as the serial item screen lists it.
+insert into lib_itemsource (itemsourceid, description) values (1, 'ซื้อ'), (2, 'บอกรับ'), (3, 'อภินันทนาการ'), (4, 'แลกเปลี่ยน');
+-- The claim letter of the central library in Thai and English, and the claims' sender address.
+insert into lib_srlclaimmessage (cdid, locationid, acqtype, language, subject, receiver, message1, sender, jobposition) values
+ (1, 1, 'บอกรับ', 'tha', 'เรื่อง ขอทวงวารสารที่ยังไม่ได้รับ', 'เรียน', 'ห้องสมุดยังไม่ได้รับวารสารตามรายการข้างล่างนี้_จึงเรียนมาเพื่อโปรดจัดส่งด้วย จะขอบคุณยิ่ง', 'หัวหน้างานวารสาร', 'บรรณารักษ์'),
+ (2, 1, 'บอกรับ', 'eng', 'Claim for issues not received', 'Dear', 'The library has not received the issues listed below._Please send them at your earliest convenience.', 'Head of Serials', 'Librarian');
+insert into lib_parameter (`key`, value) values ('srlclaim', 'serials@library.example');
+insert into lib_srlbindingvendor (bvdid, bvdname, bvdaddr, bvdprovid, bvdpostcode, bvdtel, bvdemail, bvdcontactname) values
+ ('1', 'ร้านเย็บเล่มสยาม', '12 ถนนพระราม 1', '10', '10330', '02-111-2222', 'bind@siam.example', 'คุณสมชาย');
 -- Two journals (material type 2) with their ISSN and title index entries.
 insert into lib_bibinfo (bibid, title, author, lang, bibstatusid, mattypeid, publisher, pubbeyear) values
  ('7001', 'วารสารห้องสมุด', 'สมาคมห้องสมุดแห่งประเทศไทย', 'tha', 1, 2, 'สมาคมห้องสมุดแห่งประเทศไทย', 2550),
@@ -141,7 +148,7 @@ insert into lib_ptitle (postid, indexid, bibid, tagid) values (7001, 7001, '7001
 insert into lib_srlmarcholding (holdingid, bibid, leader, vdid, locationid, indexingflag, numofyear, unitofbind, binddelay,
   claimintervel, reclaimintervel, maximumclaim, editmanualflag, delflag, freqid, enumlev1, enumlev2, enumlev3, enumlev4, enumlev5, enumlev6,
   chrolev1, chrolev2, chrolev3, chrolev4, expectdate, startpur, enum1datatype, enum2datatype)
- values ('h00000001', '7002', '00000ny   2200000   4500', 1, 1, '1', 1, 6, 30, 30, 15, 3, 0, 0, 'm', '12', '1', '0', '0', '0', '0',
+ values ('h00000001', '7002', '00000ny   2200000   4500', 5, 1, '1', 1, 6, 30, 30, 15, 3, 0, 0, 'm', '12', '1', '0', '0', '0', '0',
   '2024', '01', '0', '0', '25670115', '25670115,1', 1, 1);
 insert into lib_srltaglist (holdingid, tagid, indicator1, indicator2, subfield, linenumber) values
  ('h00000001', '008', '', '', concat('6701154p    0   4001uueng0670115', chr(30)), 1),
@@ -153,7 +160,7 @@ insert into lib_srlcheckin (checkinid, holdingid, itemid, expectdate, receivedat
  (3, 'h00000001', '', '25670315', '25670316', '28,25670315', 26, 29, 43, 2, '12', '3', '0', '0', '0', '0', '0', '0', '2024', '03', '0', '0', '0', '', 1, 3),
  (4, 'h00000001', '', '25670415', '', '', 26, 30, 43, 2, '12', '4', '0', '0', '0', '0', '0', '0', '2024', '04', '0', '0', '0', '', 1, 4),
  (5, 'h00000001', '', '25670515', '', '', 26, 28, 43, 2, '12', '5', '0', '0', '0', '0', '0', '0', '2024', '05', '0', '0', '0', '', 1, 5),
- (6, 'h00000001', '', '25670615', '', '', 26, 28, 43, 2, '12', '6', '0', '0', '0', '0', '0', '0', '2024', '06', '0', '0', '0', '', 1, 6),
+ (6, 'h00000001', '', '25670615', '', '', 26, 30, 43, 2, '12', '6', '0', '0', '0', '0', '0', '0', '2024', '06', '0', '0', '0', '', 1, 6),
  (7, 'h00000001', '', '25670715', '', '', 26, 28, 43, 2, '12', '7', '0', '0', '0', '0', '0', '0', '2024', '07', '0', '0', '0', '', 2, 7),
  (8, 'h00000001', '', '25670815', '', '', 26, 28, 43, 2, '12', '8', '0', '0', '0', '0', '0', '0', '2024', '08', '0', '0', '0', '', 2, 8),
  (9, 'h00000001', '', '25670915', '', '', 26, 28, 43, 2, '12', '9', '0', '0', '0', '0', '0', '0', '2024', '09', '0', '0', '0', '', 2, 9),
@@ -169,7 +176,7 @@ insert into lib_bibisbn (bibid, isbnissn, normalisbnissn, tagid) values ('7003',
 insert into lib_srlmarcholding (holdingid, bibid, leader, vdid, locationid, indexingflag, numofyear, unitofbind, binddelay,
   claimintervel, reclaimintervel, maximumclaim, editmanualflag, delflag, freqid, enumlev1, enumlev2, enumlev3, enumlev4, enumlev5, enumlev6,
   chrolev1, chrolev2, chrolev3, chrolev4, expectdate, startpur, enum1datatype, enum2datatype)
- values ('h00000003', '7003', '00000ny   2200000   4500', 1, 1, '0', 1, 2, 0, 30, 15, 3, 0, 0, 'q', '40', '1', '0', '0', '0', '0',
+ values ('h00000003', '7003', '00000ny   2200000   4500', 5, 1, '0', 1, 2, 0, 30, 15, 3, 0, 0, 'q', '40', '1', '0', '0', '0', '0',
   '2567', '0', '0', '0', '25670101', '25670101,101', 1, 1);
 insert into lib_srltaglist (holdingid, tagid, indicator1, indicator2, subfield, linenumber) values
  ('h00000003', '008', '', '', concat('6701014q    0   4001uutha0670101', chr(30)), 1),

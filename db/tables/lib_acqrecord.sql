@@ -1,6 +1,7 @@
+-- acqrecid is numbered by the database where an insert gives none (as the program inserts new rows).
 CREATE TABLE lib_acqrecord (
     acqreccode VARCHAR2(255),
-    acqrecid NUMBER,
+    acqrecid INT AUTO_INCREMENT,
     acqrecstatusid NUMBER,
     acqrectypeid NUMBER,
     isbnissn VARCHAR2(255),
@@ -33,5 +34,6 @@ CREATE TABLE lib_acqrecord (
     unitid NUMBER,
     userid NUMBER,
     vdid NUMBER,
-    year NUMBER
+    year NUMBER,
+    KEY (acqrecid)
 );

@@ -1,3 +1,4 @@
+-- acqtransacid is numbered by the database where an insert gives none (as the program inserts new rows).
 CREATE TABLE lib_acqrectransac (
     acqitemid NUMBER,
     actid NUMBER,
@@ -13,6 +14,7 @@ CREATE TABLE lib_acqrectransac (
     transacdate VARCHAR2(30),
     transactime VARCHAR2(30),
     unitid NUMBER,
-    acqtransacid NUMBER,
-    reftransacid NUMBER
+    acqtransacid INT AUTO_INCREMENT,
+    reftransacid NUMBER,
+    KEY (acqtransacid)
 );

@@ -1,5 +1,6 @@
+-- acqrectypeid is numbered by the database where an insert gives none (as the program inserts new rows).
 CREATE TABLE lib_acqrectype (
-    acqrectypeid NUMBER,
+    acqrectypeid INT AUTO_INCREMENT,
     continueflag NUMBER,
     description CLOB,
     dupcheckfield VARCHAR2(255),
@@ -9,5 +10,6 @@ CREATE TABLE lib_acqrectype (
     presetleader VARCHAR2(255),
     rectypenameeng VARCHAR2(255),
     rectypenamethai VARCHAR2(255),
-    slashbudgetflag NUMBER
+    slashbudgetflag NUMBER,
+    KEY (acqrectypeid)
 );

@@ -5,7 +5,7 @@ CREATE TABLE lib_invbookcase (
     floorid NUMBER,
     invbcid NUMBER,
     invbcname VARCHAR2(255),
-    invbcstatus NUMBER,
+    invbcstatus NUMBER DEFAULT 1,
     itemclassid NUMBER,
     language VARCHAR2(255),
     mappath VARCHAR2(255)

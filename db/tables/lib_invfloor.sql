@@ -3,7 +3,7 @@ CREATE TABLE lib_invfloor (
     description CLOB,
     floorid NUMBER,
     floorname VARCHAR2(255),
-    floorstatus NUMBER,
+    floorstatus NUMBER DEFAULT 1,
     locationid NUMBER,
     picturepath VARCHAR2(255),
     zone VARCHAR2(255)

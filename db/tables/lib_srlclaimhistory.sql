@@ -1,5 +1,5 @@
 CREATE TABLE lib_srlclaimhistory (
-    claimlstid NUMBER,
+    claimlstid VARCHAR2(20),
     dateact VARCHAR2(30),
     locationid NUMBER,
     officerid NUMBER,

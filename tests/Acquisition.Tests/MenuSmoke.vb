@@ -1,4 +1,4 @@
-''' <summary>Scratch: opens every menu node and reports the failures.</summary>
+''' <summary>Every menu node opens its screen without a message or an error.</summary>
 Public Class MenuSmoke
     Public Shared ReadOnly Property Nodes As IEnumerable(Of Object())
         Get
@@ -10,9 +10,7 @@ Public Class MenuSmoke
     <Fact>
     Public Sub OpensAll()
         Dim fails As New List(Of String)
-        Dim only = Environment.GetEnvironmentVariable("ACQ_NODES")
-        For Each n In Nodes.Where(Function(x) String.IsNullOrEmpty(only) OrElse only.Split(","c).Contains(x(0).ToString))
-            IO.File.AppendAllText("/tmp/acqd/smoke.progress", n(0).ToString & vbLf)
+        For Each n In Nodes
             Try
                 Opens(n(0).ToString)
             Catch ex As Exception

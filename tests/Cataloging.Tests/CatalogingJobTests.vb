@@ -124,6 +124,22 @@ Public Class CatalogingJobTests
         editor.Close()
     End Sub
     <Fact>
+    Public Sub C03_DeleteIsRefusedWhileAnItemHoldsTheRecordThenRemovesItAndItsIndex()
+        Dim bibid As String = NewRecord("ลบ " & Guid.NewGuid.ToString("N").Substring(0, 6))
+        db.Execute("insert into lib_item (itemid, barcode, bibid) values (:i, :c, :b)", New SQLParam(":i", "d" & bibid), New SQLParam(":c", "D" & bibid), New SQLParam(":b", bibid))
+        Dim editor = CType(New Cataloging.FrmMarcEditor(BelsaVik.RecordSource.Catalog).getForm(bibid, BelsaVik.OpenBibMode.Edit), Form)
+        editor.Show()
+        Assert.Contains(Session.Answering("Yes", Sub() Run(editor, "mnuEditor_MenuDeleteRecord")), Function(m) m.Contains("1"))
+        Assert.Equal("1", Scalar("select count(*) from lib_bibleader where bibid=:b", New SQLParam(":b", bibid)))
+        db.Execute("update lib_item set controlstatus=0 where bibid=:b", New SQLParam(":b", bibid))
+        Session.Answering("Yes", Sub() Run(editor, "mnuEditor_MenuDeleteRecord"))
+        Assert.Equal("0", Scalar("select count(*) from lib_bibleader where bibid=:b", New SQLParam(":b", bibid)))
+        Assert.Equal("0", Scalar("select count(*) from lib_bibdirdf where bibid=:b", New SQLParam(":b", bibid)))
+        Assert.Equal("0", Scalar("select count(*) from lib_ptitle where bibid=:b", New SQLParam(":b", bibid)))
+        editor.Close()
+    End Sub
+
+    <Fact>
     Public Sub C05_PreliminaryRecordIsFinishedInTheEditor()
         Dim bibid As String = NewRecord("เบื้องต้น " & Guid.NewGuid.ToString("N").Substring(0, 6))
         db.Execute("update lib_bibinfo set bibstatusid=3 where bibid=:b", New SQLParam(":b", bibid))

@@ -5,7 +5,7 @@ Imports BelsaVik.Database
 ''' The policy jobs (M01-M28), each opened from its node of the module menu as the shell's drop-down
 ''' does, against the stand-in database.
 ''' </summary>
-Public Class PolicyJobTests
+Partial Public Class PolicyJobTests
     Private ReadOnly db As New DbExecute
     Private ReadOnly menu As PolicyManagement.FrmMenu
 

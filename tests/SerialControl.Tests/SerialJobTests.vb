@@ -27,6 +27,8 @@ Public Class SerialJobTests
                                 handled = True
                                 tm.Stop()
                                 onForm(f)
+                                ' Mono's modal loop waits for one more message before it sees DialogResult.
+                                If f.Visible AndAlso f.DialogResult <> DialogResult.None Then f.Close()
                             End Sub
         tm.Start()
         Try
@@ -168,5 +170,123 @@ Public Class SerialJobTests
         Session.Raise(binding, "bntfind_Click", Nothing, EventArgs.Empty)
         Assert.Contains(Session.Find(Of DataGridView)(binding, "DtgSentLst").Rows.Cast(Of DataGridViewRow), Function(r) r.Cells.Cast(Of DataGridViewCell).Any(Function(c) CStr(c.Value) = "วารสารวิทยาศาสตร์ไทย"))
         binding.Close()
+    End Sub
+
+    ''' <summary>
+    ''' E05: a bindery is added in the vendor form the list opens (refused while a required field
+    ''' is empty), edited, and listed.
+    ''' </summary>
+    <Fact>
+    Public Sub ABinderyIsAddedEditedAndListed()
+        Dim list = CType(Session.OpenFromMenu(menu, "ChnodeVendor"), SerialControl.FrmBindVenderlist)
+        Dim add As New SerialControl.FrmAddbindVendor("")
+        add.Show()
+        Session.Find(Of TextBox)(add, "TxtVdName").Text = "ร้านเย็บเล่มเชียงใหม่"
+        Dim refused = Session.Answering("OK", Sub() Session.Raise(add, "btnSuccess_Click", Nothing, EventArgs.Empty))
+        Assert.Contains(refused, Function(m) m.Contains("*"))
+        Assert.Equal(DialogResult.None, add.DialogResult)
+        Session.Find(Of TextBox)(add, "TxtAdd1").Text = "12 ถนนนิมมานเหมินท์"
+        Session.Find(Of TextBox)(add, "TxtVdTel").Text = "053-111-222"
+        Session.Find(Of TextBox)(add, "TxtCon").Text = "คุณสมศรี"
+        Session.Find(Of ComboBox)(add, "CBAdd3").SelectedItem = "เชียงใหม่"
+        Session.Answering("OK", Sub() Session.Raise(add, "btnSuccess_Click", Nothing, EventArgs.Empty))
+        Assert.Equal(DialogResult.OK, add.DialogResult)
+        Dim id As String = Scalar("select bvdid from lib_srlbindingvendor where bvdname='ร้านเย็บเล่มเชียงใหม่'")
+        Assert.Equal("50", Scalar("select bvdprovid from lib_srlbindingvendor where bvdid=:id", New SQLParam(":id", id)))
+        Dim edit As New SerialControl.FrmAddbindVendor(id)
+        edit.Show()
+        Assert.Equal("053-111-222", Session.Find(Of TextBox)(edit, "TxtVdTel").Text)
+        Session.Find(Of TextBox)(edit, "TxtVdTel").Text = "053-999-000"
+        Session.Answering("OK", Sub() Session.Raise(edit, "btnSuccess_Click", Nothing, EventArgs.Empty))
+        Assert.Equal("053-999-000", Scalar("select bvdtel from lib_srlbindingvendor where bvdid=:id", New SQLParam(":id", id)))
+        list.loadBvd()
+        Assert.Contains(Session.Find(Of DataGridView)(list, "dgvBvdList").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ColBvdID").Value) = id)
+        list.Close()
+    End Sub
+
+    ''' <summary>
+    ''' E06: the vendor's late June issue is claimed (refused while none is ticked): the letter is built
+    ''' from the branch's claim letter, printed, the e-mail drafted to the vendor (refused without a
+    ''' password), and the issue is claimed with a new expected date and found in the claim history.
+    ''' </summary>
+    <Fact>
+    Public Sub ALateIssueIsClaimedByLetterAndEmail()
+        Dim claim = Session.OpenFromMenu(menu, "nodeClaim")
+        Dim vendors = Session.Find(Of DataGridView)(claim, "dgvdata")
+        Dim row = vendors.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColVdID").Value) = "5")
+        vendors.CurrentCell = row.Cells("Coledit")
+        Session.Raise(claim, "dgvdata_CellClick", vendors, New DataGridViewCellEventArgs(row.Cells("Coledit").ColumnIndex, row.Index))
+        Dim said = Session.Answering("OK", Sub() Session.Raise(claim, "BntPrint_Click", Nothing, EventArgs.Empty))
+        Assert.Equal({"กรุณาเลือกรายการที่ต้องการทวง"}, said)
+        Dim issues = Session.Find(Of DataGridView)(claim, "DtgClaimlist")
+        issues.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColChkID").Value) = "6").Cells("ColClaimChk").Value = True
+        Session.Raise(claim, "BntPrint_Click", Nothing, EventArgs.Empty)
+        Assert.Equal("เรื่อง ขอทวงวารสารที่ยังไม่ได้รับ", Session.Find(Of TextBox)(claim, "TxtTitle").Text)
+        Dim mailTo As String = "", letter As String = ""
+        WithDialog(Of SerialControl.FrmPrintdocClaim)(
+            Sub(p)
+                letter = IO.File.ReadAllText(CType(p.GetType.GetField("EmailFile", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(p), String))
+                WithDialog(Of SerialControl.FrmDrafEmail)(
+                    Sub(d)
+                        mailTo = Session.Find(Of TextBox)(d, "TxtTo").Text
+                        said.AddRange(Session.Answering("OK", Sub() Session.Raise(d, "BtnSent_Click", Nothing, EventArgs.Empty)))
+                        d.Close()
+                    End Sub, Sub() said = Session.Answering("Yes", Sub() Session.Raise(p, "BtnClose_Click", Nothing, EventArgs.Empty)))
+            End Sub, Sub() Session.Raise(claim, "BntPrintDoc_Click", Nothing, EventArgs.Empty))
+        Assert.Contains("Journal of Library Science", letter)
+        Assert.Equal("orders@thaijournals.example", mailTo)
+        Assert.Contains("กรุณาระบุรหัสผ่านอีเมล์", said)
+        Assert.Equal("31", Scalar("select checkstatus from lib_srlcheckin where checkinid=6"))
+        Dim list As String = Scalar("select claimlstid from lib_srlclaimlst where checkinid=6")
+        Assert.Equal({"1", "1", "5"}, {Scalar("select printflag from lib_srlclaimlst where checkinid=6"), Scalar("select count(*) from lib_srlclaimhistory where claimlstid=:c", New SQLParam(":c", list)), Scalar("select vdid from lib_srlclaimhistory where claimlstid=:c", New SQLParam(":c", list))})
+        Dim history = Session.Find(Of TabControl)(claim, "TabClaim")
+        history.SelectedIndex = 2
+        Assert.Contains(Session.Find(Of DataGridView)(claim, "dtgSearch").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ColCChkID").Value) = "6")
+        claim.Close()
+    End Sub
+
+    ''' <summary>
+    ''' E07: the dashboard the home window creates from the module counts the late issues (one more
+    ''' falls late) and opens the claims from their row.
+    ''' </summary>
+    <Fact>
+    Public Sub TheDashboardCountsLateIssuesAndOpensTheClaims()
+        db.Execute("update lib_srlcheckin set checkstatus=30 where checkinid=9")
+        Dim asm = GetType(SerialControl.FrmMenu).Assembly
+        Dim dash = DirectCast(Activator.CreateInstance(asm.GetType(asm.GetName.Name & ".FrmDash")), BelsaVik.ItfDash)
+        dash.loadTask()
+        Dim late = dash.getTaskList()(3)
+        Assert.Equal(Scalar("select count(*) from lib_srlcheckin where checkstatus=30"), late.Amount)
+        dash.CallForm(late.RowID)
+        Dim claim = BelsaVik.PublicVar.MainForm.ActiveMdiChild
+        Assert.IsType(Of SerialControl.FrmMainClaim)(claim)
+        Assert.Contains(Session.Find(Of DataGridView)(claim, "dgvdata").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ColVdID").Value) = "5")
+        claim.Close()
+    End Sub
+
+    ''' <summary>
+    ''' E08: the screens cataloguing opens by reflection: the check-in of a journal's holding
+    ''' (ItfMainCheckin, as the MARC editor's menu does) lists its issues, and a copy of the journal
+    ''' registered through ItfSrlItem (as the item list does), refused without a barcode, is stored.
+    ''' </summary>
+    <Fact>
+    Public Sub CataloguingOpensTheCheckInAndRegistersACopy()
+        Dim asm = GetType(SerialControl.FrmMenu).Assembly
+        Dim checkin = DirectCast(Activator.CreateInstance(asm.GetType(asm.GetName.Name & ".FrmMainCheckin")), BelsaVik.ItfMainCheckin).getForm("7002", "h00000001", BelsaVik.SerialMode.Control)
+        checkin.MdiParent = BelsaVik.PublicVar.MainForm
+        checkin.Show()
+        Dim grid = Session.Find(Of TabPage)(checkin, "T3").Controls.OfType(Of SerialControl.MCheckin).Single
+        Assert.Contains(Session.Find(Of DataGridView)(grid, "dtgCheck").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ColChk").Value) = "7")
+        checkin.Close()
+        Dim item = DirectCast(Activator.CreateInstance(asm.GetType(asm.GetName.Name & ".FrmSrlItem")), BelsaVik.ItfSrlItem).getForm("7002", "", "", "", BelsaVik.OpenMode.Add)
+        item.Show()
+        Dim said = Session.Answering("OK", Sub() Session.Raise(item, "btnSuccess_Click", Nothing, EventArgs.Empty))
+        Assert.Contains(said, Function(m) m.Contains("กรุณาระบุบาร์โค้ด"))
+        Session.Find(Of TextBox)(item, "txtBarcode").Text = "S0000123"
+        Session.Find(Of TextBox)(item, "txtVolume").Text = "12(2567)"
+        said = Session.Answering("OK", Sub() Session.Raise(item, "btnSuccess_Click", Nothing, EventArgs.Empty))
+        Assert.True(item.DialogResult = DialogResult.OK, String.Join(" | ", said))
+        Assert.Equal("7002", Scalar("select bibid from lib_item where barcode='S0000123'"))
+        item.Close()
     End Sub
 End Class

@@ -92,12 +92,13 @@ Public Class IndexZ39
         Dim db As New DbExecute
         sql = "select leader from lib_bibleader where bibid=:bibid "
         leader = db.GetResult(sql, New SQLParam(":bibid", bibid))
+        ' No leader: a failed query, or a record deleted (del_bib) before its index update.
         If leader = "" Then
             Dim e As String = db.GetError
             If e <> "" Then
                 log.Log(String.Format("getRecord({0}) - {1}", bibid, e))
-                Exit Sub
             End If
+            Exit Sub
         End If
         sql = "select tagid, indicator1, indicator2, subfield from lib_bibdirdf "
         sql &= "where bibid=:bibid order by tagid, linenumber "

@@ -1,3 +1,0 @@
-CREATE TABLE lib_acqcheckrepeat (
-    bibid VARCHAR2(50)
-);

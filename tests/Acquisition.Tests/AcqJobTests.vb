@@ -1,0 +1,199 @@
+Imports BelsaVik.Database
+
+''' <summary>
+''' The acquisition jobs, each opened from its menu node as the shell's drop-down does, on the
+''' suggestions, vendors and budgets of db/seed/acquisition.sql.
+''' </summary>
+Public Class AcqJobTests
+    Private ReadOnly db As New DbExecute
+    Private ReadOnly menu As Global.Acquisition.FrmMenu
+
+    Public Sub New()
+        Session.SignIn()
+        BelsaVik.PublicVar.MainForm.WindowState = FormWindowState.Normal
+        BelsaVik.PublicVar.MainForm.Bounds = New Drawing.Rectangle(0, 0, 1360, 760)
+        menu = New Global.Acquisition.FrmMenu
+    End Sub
+
+    Private Function Scalar(sql As String, ParamArray params() As SQLParam) As String
+        Return db.GetResult(sql, params)
+    End Function
+
+    ''' <summary>The screen's own field of that name (a designer control or a page).</summary>
+    Private Shared Function Field(Of T)(owner As Object, name As String) As T
+        Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public
+        Dim type = owner.GetType
+        Do While type IsNot Nothing
+            Dim p = type.GetProperty(name, flags Or Reflection.BindingFlags.DeclaredOnly)
+            If p IsNot Nothing Then Return CType(p.GetValue(owner), T)
+            Dim f = type.GetField(name, flags Or Reflection.BindingFlags.DeclaredOnly)
+            If f IsNot Nothing Then Return CType(f.GetValue(owner), T)
+            type = type.BaseType
+        Loop
+        Throw New MissingMemberException(owner.GetType.Name, name)
+    End Function
+
+    ''' <summary>
+    ''' Runs action as the officer would click through it: each message box is answered with the
+    ''' button answer, each other dialog that opens is handed to handlers(its type name) (closed
+    ''' with OK when none is given). Returns the messages and dialog names seen. The answers are
+    ''' posted (BeginInvoke), so a dialog opened by an answer is seen too.
+    ''' </summary>
+    Private Shared Function Run(answer As String, action As Action, Optional handlers As Dictionary(Of String, Action(Of Form)) = Nothing) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim done As New HashSet(Of Form)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                   If f Is BelsaVik.PublicVar.MainForm OrElse Not f.Visible OrElse Not f.Modal OrElse done.Contains(f) Then Continue For
+                                   done.Add(f)
+                                   Dim dialog = f
+                                   If f.GetType.FullName.Contains("MessageBox") Then
+                                       Dim text = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                       seen.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
+                                       Dim buttons = f.Controls.OfType(Of Button).ToList
+                                       Dim b = If(buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = answer), buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = "OK"))
+                                       f.BeginInvoke(New Action(Sub() If b IsNot Nothing Then b.PerformClick() Else dialog.Close()))
+                                   Else
+                                       seen.Add(f.GetType.Name)
+                                       Dim handle As Action(Of Form) = Nothing
+                                       If handlers Is Nothing OrElse Not handlers.TryGetValue(f.GetType.Name, handle) Then handle = Sub(x) x.DialogResult = DialogResult.OK
+                                       f.BeginInvoke(New Action(Sub() handle(dialog)))
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Return seen
+    End Function
+
+    ''' <summary>Makes the grid row whose column holds value the current row.</summary>
+    Private Shared Sub Choose(grid As DataGridView, column As String, value As String)
+        ' A bound grid may hold the field in its rows without showing it as a column.
+        Dim valueOf = Function(r As DataGridViewRow) If(grid.Columns.Contains(column), CStr(r.Cells(column).Value), Convert.ToString(DirectCast(r.DataBoundItem, DataRowView)(column)))
+        Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) valueOf(r) = value)
+        grid.CurrentCell = row.Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+    End Sub
+
+
+    ''' <summary>Opens the node's screen; fails on any message it shows while opening.</summary>
+    Private Function Open(node As String) As Form
+        Dim form As Form = Nothing
+        Dim asked = Session.Answering("OK", Sub() form = Session.OpenFromMenu(menu, node))
+        Assert.True(asked.Count = 0, node & ": " & String.Join(" | ", asked))
+        Return form
+    End Function
+
+    ''' <summary>Ticks the grid rows whose column holds one of the values.</summary>
+    Private Shared Sub Tick(grid As DataGridView, column As String, ParamArray values() As String)
+        For Each r As DataGridViewRow In grid.Rows
+            If values.Contains(CStr(r.Cells(column).Value)) Then r.Cells(0).Value = True
+        Next
+    End Sub
+
+    ''' <summary>Sends suggestion sgid to acquisition as A10 does; returns its title's acqbibid.</summary>
+    Private Function SendSuggestion(sgid As String) As String
+        Dim form = Open("suggestion")
+        Tick(Field(Of DataGridView)(form, "dgvSuggestion"), "ColSGID", sgid)
+        Session.Answering("Yes", Sub() Session.Raise(form, "BtnACQ_Click", Nothing, EventArgs.Empty))
+        form.Close()
+        Return Scalar("select max(acqbibid) from lib_acqitem where origin = 'SG' and originid = :sgid", New SQLParam(":sgid", sgid))
+    End Function
+
+    ''' <summary>Selects a title for ordering (A11, Create purchase order); returns the messages.</summary>
+    Private Function SelectForOrder(acqbibid As String) As List(Of String)
+        Dim form = Open("selectacq")
+        Tick(Field(Of DataGridView)(form, "dgvSuggestion"), "ColACQBIBID", acqbibid)
+        Dim asked = Session.Answering("Yes", Sub() Session.Raise(form, "btnCreatePO_Click", Nothing, EventArgs.Empty))
+        form.Close()
+        Return asked
+    End Function
+
+    <Fact>
+    Public Sub A01_DashboardCountsTheWaitingTasksAndOpensTheirScreens()
+        Dim dash = DirectCast(Open("dashboard"), BelsaVik.ItfDash)
+        Dim tasks = dash.getTaskList
+        Assert.Equal(Scalar("select count(*) from lib_acqsuggestion where sgstatus = 0"), tasks(0).Amount)
+        Session.Answering("OK", Sub() dash.CallForm(4))
+        Assert.Equal("FrmQuotation", BelsaVik.PublicVar.MainForm.ActiveMdiChild.GetType.Name)
+        BelsaVik.PublicVar.MainForm.ActiveMdiChild.Close()
+    End Sub
+
+    <Fact>
+    Public Sub A03_KeywordFindsTheSuggestionAndTheCatalogueRecord()
+        Dim form = Open("ResourceRecord")
+        Dim asked = Session.Answering("OK", Sub() Session.Raise(form, "btSearch_Click", Nothing, EventArgs.Empty))
+        Assert.Equal({"โปรดระบุคำค้น"}, asked)
+        Session.Find(Of TextBox)(form, "tbxKeyword").Text = "ประวัติศาสตร์การพิมพ์"
+        Global.Acquisition.ComboValue.SelectValue(Session.Find(Of ComboBox)(form, "cbbLocation"), 1)
+        asked = Session.Answering("OK", Sub() Session.Raise(form, "btSearch_Click", Nothing, EventArgs.Empty))
+        Assert.True(Session.Find(Of DataGridView)(form, "dgvDb").Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells("ColDbBIBID").Value) = "b00000100"), String.Join(" | ", asked) & Session.Find(Of DataGridView)(form, "dgvDb").Rows.Count)
+        Assert.Equal(1, Session.Find(Of DataGridView)(form, "dgvWeb").Rows.Count)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub A05_BudgetTransactionsListedAndSearchAsksForTheUnit()
+        Dim form = Open("ACQTRANSAC")
+        Dim grid = Session.Find(Of DataGridView)(form, "dgvTransac")
+        Assert.Equal(CInt(Scalar("select count(*) from lib_acqrectransac")), grid.Rows.Count)
+        Dim asked = Session.Answering("OK", Sub() Session.Raise(form, "btnSearch_Click", Nothing, EventArgs.Empty))
+        Assert.Contains("กรุณากำหนด BudgetUnit", asked)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub A07_NewBudgetSavedOnceAndItsCodeRefusedTwice()
+        Dim form = Open("SetBudgetPolicy")
+        Dim fill = New Dictionary(Of String, Action(Of Form)) From {{"DlgManageBudget", Sub(d)
+                                                                                         Session.Find(Of TextBox)(d, "tbxBCODE").Text = "FY2571"
+                                                                                         Session.Find(Of TextBox)(d, "tbxBNAME").Text = "งบประมาณประจำปี 2571"
+                                                                                         Session.Raise(d, "BtSave_Click", Nothing, EventArgs.Empty)
+                                                                                         If d.Visible Then d.Close()
+                                                                                     End Sub}}
+        Run("OK", Sub() Session.Raise(form, "SBaddBudget_Click", Nothing, EventArgs.Empty), fill)
+        Assert.Equal("1", Scalar("select count(*) from lib_acqrecbudget where budgetcode = 'FY2571' and status = 1"))
+        Dim asked = Run("OK", Sub() Session.Raise(form, "SBaddBudget_Click", Nothing, EventArgs.Empty), fill)
+        Assert.Contains("The same BudgetName Or BudgetCode in the system.", asked)
+        Assert.Equal("1", Scalar("select count(*) from lib_acqrecbudget where budgetcode = 'FY2571'"))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub A09_ProcessStatusActivatedTakesTheNextOrder()
+        Dim form = Open("SetProcessPolicy")
+        Dim grid = Session.Find(Of DataGridView)(form, "dgvNonActive")
+        Dim asked = Session.Answering("OK", Sub() Session.Raise(form, "btnActive_Click", Nothing, EventArgs.Empty))
+        Assert.Equal({"Please Select Row in Table Non Active"}, asked)
+        For Each r As DataGridViewRow In grid.Rows
+            r.Cells("ColNAChecked").Value = CStr(r.Cells("ColNAProcessID").Value) = "5"
+        Next
+        Session.Answering("OK", Sub() Session.Raise(form, "btnActive_Click", Nothing, EventArgs.Empty))
+        Assert.Equal("1|5", Scalar("select concat(concat(activestatus, '|'), orderid) from lib_acqrecprocess where processid = 5"))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub A10_SuggestionSentToAcquisitionBecomesATitleWaitingForSelection()
+        Dim form = Open("suggestion")
+        Dim grid = Field(Of DataGridView)(form, "dgvSuggestion")
+        Assert.Contains(grid.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ColSGID").Value) = "1")
+        Tick(grid, "ColSGID", "1")
+        Dim asked = Session.Answering("Yes", Sub() Session.Raise(form, "BtnACQ_Click", Nothing, EventArgs.Empty))
+        Assert.True(Scalar("select sgstatus from lib_acqsuggestion where sgid = 1") = "2", String.Join(" | ", asked))
+        Assert.Equal("2", Scalar("select count(*) from lib_acqitem i join lib_acqbib b on i.acqbibid = b.acqbibid where b.title = 'การจัดการห้องสมุดยุคดิจิทัล' and i.processid = 2"))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub A11_TitleSelectedForOrderingWaitsForItsApprovalDocumentInAnOpenBudget()
+        Dim acqbibid = SendSuggestion("2")
+        Dim asked = SelectForOrder(acqbibid)
+        Assert.True(Scalar("select count(*) from lib_acqitem where acqbibid = :b and processid = 301 and acqtypeid = 4", New SQLParam(":b", acqbibid)) = "1", String.Join(" | ", asked))
+    End Sub
+End Class

@@ -1,0 +1,175 @@
+Imports BelsaVik.Database
+Imports CreateList
+
+''' <summary>The create-list jobs, opened from the part's two menus as the shell opens them.</summary>
+Public Class ListJobTests
+    Private ReadOnly db As New DbExecute
+
+    Public Sub New()
+        Session.SignIn()
+    End Sub
+
+    Private Function Scalar(sql As String, ParamArray params() As SQLParam) As String
+        Return db.GetResult(sql, params)
+    End Function
+
+    ''' <summary>Two bibs whose title holds the word, and one that doesn't.</summary>
+    Private Function TitledBibs(word As String) As String()
+        Dim titles = {word & " one", word & " two", "Other"}
+        Dim bibs = titles.Select(Function(t) Records.AddBib("245|10|$a" & t)).ToArray
+        For i = 0 To 2
+            db.Execute("update lib_bibinfo set title=:t where bibid=:b", New SQLParam(":t", titles(i)), New SQLParam(":b", bibs(i)))
+        Next
+        Return bibs
+    End Function
+
+    ''' <summary>A new bib list as the list screen's New button opens it: title contains word, showing the title.</summary>
+    Private Function NewTitleList(word As String) As FrmCreateList
+        Dim frm As New FrmCreateList(FrmCreateList.ListType.CreateList, CreateListType.Bibliographic, "", "")
+        frm.Show()
+        Dim grid = Session.Find(Of DataGridView)(frm, "dgvStatement")
+        grid.CurrentCell = grid.Rows(0).Cells("ColField")
+        Session.Raise(frm, "cmsField_ItemClicked", Nothing, New ToolStripItemClickedEventArgs(New ToolStripMenuItem("Title") With {.Tag = 1D}))
+        grid.CurrentCell = grid.Rows(0).Cells("ColCond")
+        Session.Raise(frm, "cmsCond_ItemClicked", Nothing, New ToolStripItemClickedEventArgs(New ToolStripMenuItem("contains") With {.Tag = 11S}))
+        grid.Rows(0).Cells("ColValue1").Value = word
+        Session.Find(Of ListView)(frm, "lsvGen").Items.Cast(Of ListViewItem).First(Function(i) i.Text = "Title").Checked = True
+        Return frm
+    End Function
+
+    ''' <summary>The list and its review file, saved from the list dialog; returns their ids.</summary>
+    Private Function SavedReviewFile(word As String) As String()
+        Dim frm = NewTitleList(word)
+        Session.Raise(frm, "tsbStmView_Click", Nothing, EventArgs.Empty)
+        Session.Find(Of TextBox)(frm, "txtCrlName").Text = word
+        Session.Answering("OK", Sub() Session.Raise(frm, "tsbStmSaveAs_Click", Nothing, EventArgs.Empty))
+        Session.Find(Of TextBox)(frm, "txtRvfName").Text = word & " file"
+        Session.Answering("OK", Sub() Session.Raise(frm, "tsbRvfSaveAs_Click", Nothing, EventArgs.Empty))
+        frm.Close()
+        Dim crlid = Scalar("select crlid from lib_crl where crlname=:n and crlstatus='1'", New SQLParam(":n", word))
+        Return {crlid, Scalar("select rvfid from lib_crlreviewfile where crlid=:c", New SQLParam(":c", crlid))}
+    End Function
+
+    <Fact>
+    Public Sub T02_ReviewFileOpensWithItsRecordsAndIsDeletedAfterItsBackup()
+        Dim word As String = "Rvf" & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim bibs = TitledBibs(word)
+        Dim rvfid = SavedReviewFile(word)(1)
+        Dim opened As New FrmReviewFile(rvfid)
+        Dim records = Session.Find(Of DataGridView)(opened, "dgvRecord").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(CType(r.DataBoundItem, DataRowView)(0))).ToList
+        Assert.Equal({bibs(0), bibs(1)}, records.OrderBy(Function(x) x))
+        opened.Dispose()
+
+        Dim form = Session.OpenFromMenu(New FrmMenu(True), "mnuReviewFile")
+        Dim grid = Session.Find(Of DataGridView)(form, "dgvRvf")
+        Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColRvfID").Value) = rvfid)
+        Assert.Equal("2", CStr(row.Cells("ColRvfTotal").Value))
+        Dim asked = Session.Answering("Yes", Sub() Session.Raise(form, "dgvRvf_CellClick", grid, New DataGridViewCellEventArgs(grid.Columns("ColRvfDel").Index, row.Index)))
+        Assert.Single(asked)
+        Assert.Equal("0", Scalar("select rvfstatus from lib_crlreviewfile where rvfid=:r", New SQLParam(":r", rvfid)))
+        Assert.Equal("0", Scalar("select count(*) from lib_crlreviewfilerec where rvfid=:r", New SQLParam(":r", rvfid)))
+        Assert.DoesNotContain(grid.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ColRvfID").Value) = rvfid)
+        form.Close()
+    End Sub
+
+    ''' <summary>The records of a review file, sent from the global update's review-file tab to its commands.</summary>
+    Private Function SentToCommands(form As Form, rvfid As String) As Form
+        Dim search = Session.Find(Of Form)(form, "FrmGBSearchRvf")
+        Dim types = Session.Find(Of ToolStrip)(search, "tscRvf").Items.OfType(Of ToolStripComboBox).First
+        types.ComboBox.SelectedValue = types.ComboBox.Items.Cast(Of DataRowView).First(Function(r) CInt(r("typeid")) = 1)("typeid")
+        Dim files = Session.Find(Of DataGridView)(search, "dgvRvf")
+        files.CurrentCell = files.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColRvfID").Value) = rvfid).Cells("ColRvfName")
+        Session.Raise(search, "tsbViewRvf_Click", Nothing, EventArgs.Empty)
+        Session.Raise(search, "btnSend_Click", Nothing, EventArgs.Empty)
+        Return Session.Find(Of Form)(form, "FrmGbCommand")
+    End Function
+
+    ''' <summary>Previews the general command on the bibs' language and runs it; returns the messages.</summary>
+    Private Function LanguageChanged(command As Form, commandName As String, value As String) As List(Of String)
+        Dim general = Session.Find(Of ucCommandGeneral)(command, "ucCommandGeneral")
+        Dim fields = Session.Find(Of ComboBox)(general, "cmbField")
+        fields.SelectedItem = fields.Items.Cast(Of DataRowView).First(Function(r) CStr(r("listfieldname")) = "Language")
+        Dim commands = Session.Find(Of ComboBox)(general, "cmbCommand")
+        commands.SelectedItem = commands.Items.Cast(Of DataRowView).First(Function(r) CStr(r("cmdname")) = commandName)
+        Session.Find(Of TextBox)(general, "txtValue1").Text = value
+        Session.Raise(general, "btnPreview_Click", Nothing, EventArgs.Empty)
+        Return Session.Answering("OK", Sub() Session.Raise(command, "btnUpdate_Click", Nothing, EventArgs.Empty))
+    End Function
+
+    <Fact>
+    Public Sub T03_GlobalUpdateChangesTheReviewFilesRecordsAndKeepsTheirOldValues()
+        Dim word As String = "Gb" & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim bibs = TitledBibs(word)
+        For Each b In bibs
+            db.Execute("update lib_bibinfo set lang='eng' where bibid=:b", New SQLParam(":b", b))
+        Next
+        Dim rvfid = SavedReviewFile(word)(1)
+        Dim form = Session.OpenFromMenu(New FrmMenu(False), "mnuGlobalUpdate")
+        Dim command = SentToCommands(form, rvfid)
+        Assert.Equal({"ปรับปรุงข้อมูลเสร็จสิ้น"}, LanguageChanged(command, "Add to end of field", "-x"))
+        Assert.Equal({"eng-x", "eng-x", "eng"}, bibs.Select(Function(b) Scalar("select lang from lib_bibinfo where bibid=:b", New SQLParam(":b", b))))
+        Dim gbid = Scalar("select max(gbid) from lib_gb")
+        Assert.Equal("2", Scalar("select count(*) from lib_gbdata where gbid=:g and gbpredata='eng' and gbpostdata='eng-x'", New SQLParam(":g", gbid)))
+        Session.Raise(command, "btnResult_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(2, Session.Find(Of DataGridView)(Session.Find(Of Form)(form, "FrmGbResult"), "dgvSuccess").Rows.Count)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub T04_RollbackRestoresTheBatchsRecords()
+        Dim word As String = "Rb" & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim bibs = TitledBibs(word)
+        For Each b In bibs
+            db.Execute("update lib_bibinfo set lang='eng' where bibid=:b", New SQLParam(":b", b))
+        Next
+        Dim update = Session.OpenFromMenu(New FrmMenu(False), "mnuGlobalUpdate")
+        LanguageChanged(SentToCommands(update, SavedReviewFile(word)(1)), "Change field", "tha")
+        update.Close()
+        Dim gbid = Scalar("select max(gbid) from lib_gb")
+        Assert.Equal("tha", Scalar("select lang from lib_bibinfo where bibid=:b", New SQLParam(":b", bibs(0))))
+
+        Dim form = Session.OpenFromMenu(New FrmMenu(False), "mnuRollback")
+        Dim types = Session.Find(Of ToolStrip)(form, "tscRvf").Items.OfType(Of ToolStripComboBox).First
+        types.ComboBox.SelectedValue = types.ComboBox.Items.Cast(Of DataRowView).First(Function(r) CInt(r("typeid")) = 1)("typeid")
+        Dim batches = Session.Find(Of DataGridView)(form, "dgvGBTransac")
+        Dim row = batches.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("colgbid").Value) = gbid)
+        Session.Raise(form, "dgvGBTransac_CellClick", batches, New DataGridViewCellEventArgs(batches.Columns("colgbview").Index, row.Index))
+        Assert.Equal(2, Session.Find(Of DataGridView)(form, "dgvRbRecords").Rows.Count)
+        Assert.Equal({"ปรับปรุงข้อมูลเสร็จสิ้น"}, Session.Answering("OK", Sub() Session.Raise(form, "btnUpdate_Click", Nothing, EventArgs.Empty)))
+        Assert.Equal({"eng", "eng", "eng"}, bibs.Select(Function(b) Scalar("select lang from lib_bibinfo where bibid=:b", New SQLParam(":b", b))))
+        Assert.Equal("1", Scalar("select gbrollbackst from lib_gb where gbid=:g", New SQLParam(":g", gbid)))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub T01_ListFindsTheRecordsAndIsSavedWithItsReviewFile()
+        Dim word As String = "Crl" & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim bibs = TitledBibs(word)
+        Dim list = Session.OpenFromMenu(New FrmMenu(True), "mnuCreateList")
+        Dim frm = NewTitleList(word)
+        Session.Raise(frm, "tsbStmView_Click", Nothing, EventArgs.Empty)
+        Dim found = Session.Find(Of DataGridView)(frm, "dgvRecord").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(CType(r.DataBoundItem, DataRowView)(0))).ToList
+        Assert.Equal({bibs(0), bibs(1)}, found.OrderBy(Function(x) x))
+
+        Assert.Contains("กรุณาระบุชื่อ Create list", Session.Answering("OK", Sub() Session.Raise(frm, "tsbStmSaveAs_Click", Nothing, EventArgs.Empty)))
+        Session.Find(Of TextBox)(frm, "txtCrlName").Text = word
+        Session.Answering("OK", Sub() Session.Raise(frm, "tsbStmSaveAs_Click", Nothing, EventArgs.Empty))
+        Dim crlid = Scalar("select crlid from lib_crl where crlname=:n and crlstatus='1'", New SQLParam(":n", word))
+        Assert.NotEqual("", crlid)
+        Session.Find(Of TextBox)(frm, "txtRvfName").Text = word & " file"
+        Session.Answering("OK", Sub() Session.Raise(frm, "tsbRvfSaveAs_Click", Nothing, EventArgs.Empty))
+        Dim rvfid = Scalar("select rvfid from lib_crlreviewfile where crlid=:c", New SQLParam(":c", crlid))
+        Assert.Equal("2", Scalar("select rvfsumrecord from lib_crlreviewfile where rvfid=:r", New SQLParam(":r", rvfid)))
+        Assert.Equal("2", Scalar("select count(*) from lib_crlreviewfilerec where rvfid=:r", New SQLParam(":r", rvfid)))
+        frm.Close()
+
+        ' The list screen shows the saved list under its type, with its review file.
+        Dim types = Session.Find(Of ToolStrip)(list, "ToolStrip1").Items.OfType(Of ToolStripComboBox).First
+        types.ComboBox.SelectedValue = types.ComboBox.Items.Cast(Of DataRowView).First(Function(r) CInt(r("typeid")) = 1)("typeid")
+        Dim lists = Session.Find(Of DataGridView)(list, "dgvCrl")
+        Dim row = lists.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColCrlName").Value) = word)
+        lists.CurrentCell = row.Cells("ColCrlName")
+        Assert.Equal(word & " file", CStr(Session.Find(Of DataGridView)(list, "dgvRvf").Rows(0).Cells("ColRvfName").Value))
+        list.Close()
+    End Sub
+End Class

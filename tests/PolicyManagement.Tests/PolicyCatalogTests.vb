@@ -1,0 +1,131 @@
+Imports BelsaVik
+Imports BelsaVik.Database
+
+''' <summary>The serial, inventory, cataloguing, Z39.50, template and authority policies.</summary>
+Partial Public Class PolicyJobTests
+
+    <Fact>
+    Public Sub M16_ACheckInStatusNameIsTakenOnce()
+        Dim name As String = "Sts " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        For Each expected In {DialogResult.OK, DialogResult.None}
+            Dim status As New PolicyManagement.FrmSrlAddStatus("", "", 0)
+            status.Show()
+            Session.Find(Of TextBox)(status, "txtStname").Text = name
+            Session.Find(Of TextBox)(status, "txtStdescrip").Text = "on the shelf"
+            Session.Answering("OK", Sub() Session.Find(Of Button)(status, "btnSuccess").PerformClick())
+            Assert.Equal(expected, status.DialogResult)
+            status.Close()
+        Next
+        Dim form = Open("mnuStatus")
+        Assert.Single(Session.Find(Of DataGridView)(form, "dgvStatus").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ColStsName").Value) = name)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M20_AFloorNamedTwiceInABranchIsRefusedAndTheFirstIsListed()
+        Dim name As String = "Floor " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim form = Open("mnuPOInv")
+        Dim location = CType(Item(form, "tscFLocation"), ToolStripComboBox).ComboBox.SelectedValue.ToString
+        For Each expected In {DialogResult.OK, DialogResult.None}
+            Dim floor As New PolicyManagement.FrmInvFloor(location)
+            Session.Answering("OK", Sub() floor.Show())
+            Session.Find(Of TextBox)(floor, "txtName").Text = name
+            Session.Answering("OK", Sub() Session.Find(Of Button)(floor, "btnSuccess").PerformClick())
+            Assert.Equal(expected, floor.DialogResult)
+            floor.Close()
+        Next
+        Session.Raise(form, "tscFLocation_SelectionChangeCommitted", Nothing, EventArgs.Empty)
+        Assert.Single(Session.Find(Of DataGridView)(form, "dgvFloor").Rows.Cast(Of DataGridViewRow), Function(r) r.Cells.Cast(Of DataGridViewCell).Any(Function(c) CStr(c.Value) = name))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M22_AnIndexRuleOfATagAndTypeIsTakenOnce()
+        db.Execute("delete from lib_ipolicy where type='CALLLOCAL'")
+        For Each expected In {DialogResult.OK, DialogResult.None}
+            Dim rule As New PolicyManagement.FrmBibIndex
+            rule.Show()
+            Session.Find(Of ComboBox)(rule, "cboType").SelectedItem = "CALLLOCAL"
+            Session.Find(Of ComboBox)(rule, "cboTag").SelectedIndex = 0
+            Session.Find(Of TextBox)(rule, "txtSubfield").Text = "ab"
+            Session.Answering("OK", Sub() Session.Find(Of Button)(rule, "btnSave").PerformClick())
+            Assert.Equal(expected, rule.DialogResult)
+            rule.Close()
+        Next
+        Assert.Equal("1", Scalar("select count(*) from lib_ipolicy where type='CALLLOCAL' and subfield='ab'"))
+        Dim form = Open("mnuBibIndex")
+        Assert.Contains(Session.Find(Of DataGridView)(form, "dgvIndex").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ColType").Value) = "CALLLOCAL")
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M23_AZ3950ServerNeedsADigitPortAndKeepsItsElementSet()
+        Dim name As String = "Z " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim server As New PolicyManagement.FrmZ39Server
+        server.Show()
+        Session.Find(Of TextBox)(server, "txtServer").Text = name
+        Session.Find(Of TextBox)(server, "txtIPAddr").Text = "127.0.0.1"
+        Session.Find(Of TextBox)(server, "txtDBName").Text = "books"
+        Session.Find(Of TextBox)(server, "txtPort").Text = "21OO"
+        Assert.Single(Session.Answering("OK", Sub() Session.Find(Of Button)(server, "btnSuccess").PerformClick()))
+        Session.Find(Of TextBox)(server, "txtPort").Text = "2100"
+        Session.Find(Of Button)(server, "btnSuccess").PerformClick()
+        Assert.Equal(DialogResult.OK, server.DialogResult)
+        Assert.Equal("F|2100|Unicode (utf-8)", Scalar("select elementset||'|'||port||'|'||querycharset from lib_zserver where servername=:n", New SQLParam(":n", name)))
+        server.Close()
+        Dim form = Open("mnuZ39")
+        Assert.Contains(Session.Find(Of DataGridView)(form, "dgvZ39").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ColZName").Value) = name)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M24_AnRdaAbbreviationIsAddedOnce()
+        Dim abbr As String = "ab" & Guid.NewGuid.ToString("N").Substring(0, 4)
+        Dim form = Open("mnuRDAAbbr")
+        For Each said In {0, 1}
+            Item(form, "tsbIns").PerformClick()
+            Session.Find(Of TextBox)(form, "txtAbbr").Text = abbr
+            Session.Find(Of TextBox)(form, "txtFull").Text = "abbreviated"
+            Assert.Equal(said, Session.Answering("OK", Sub() Session.Find(Of Button)(form, "btnSave").PerformClick()).Count)
+        Next
+        Assert.Equal("abbreviated", Scalar("select fullname from lib_rdaabbreviations where abbreviation=:a", New SQLParam(":a", abbr)))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M25_AHoldingsTemplateIsSavedListedAndMadeTheDefault()
+        Dim name As String = "Tpl " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim form = Open("mnuHoldTemplate")
+        Item(form, "tsbNew").PerformClick()
+        Dim editor = PublicVar.MainForm.MdiChildren.OfType(Of PolicyManagement.FrmTemplateEditor).Last
+        Session.Find(Of TextBox)(editor, "txtName").Text = name
+        Dim lines = Session.Find(Of DataGridView)(editor, "dgvLine")
+        lines.Rows.Add("85", "", "", "", False)
+        Assert.Single(Session.Answering("OK", Sub() Session.Find(Of Button)(editor, "btnSave").PerformClick()))
+        lines.Rows(lines.Rows.Count - 1).Cells(0).Value = "852"
+        Session.Answering("OK", Sub() Session.Find(Of Button)(editor, "btnSave").PerformClick())
+        Dim list = Session.Find(Of ListView)(form, "lvwTemplate")
+        Dim saved = list.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = name)
+        Dim id = Scalar("select templateid from lib_template where templatename=:n", New SQLParam(":n", name))
+        Assert.Equal("852", Scalar("select tagid from lib_templatedata where templateid=:id order by linenumber desc fetch first 1 rows only", New SQLParam(":id", id)))
+        saved.Selected = True
+        Item(form, "tsbDefault").PerformClick()
+        Assert.Equal(id, Scalar("select templateid from lib_templatedefault where officerid=:o and templatetype='2'", New SQLParam(":o", Member.Users.UserID)))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M26_ALanguageIsLinkedForSubjectHeadings()
+        Dim form = Open("mnuAuthLinkLang")
+        Dim selected = Session.Find(Of DataGridView)(form, "dgvSelectedLanguage")
+        Dim code = CStr(selected.Rows(0).Cells("SELECTEDLANGCODE").Value)
+        selected.Rows(0).Cells(0).Value = True
+        Session.Find(Of Button)(form, "btnUnSelectLang").PerformClick()
+        Assert.Equal("0", Scalar("select authflag from lib_language where langcode=:c", New SQLParam(":c", code)))
+        Dim all = Session.Find(Of DataGridView)(form, "dgvAllLanguage")
+        all.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("LANGCODE").Value) = code).Cells(0).Value = True
+        Session.Find(Of Button)(form, "btnSelectLang").PerformClick()
+        Assert.Equal("1", Scalar("select authflag from lib_language where langcode=:c", New SQLParam(":c", code)))
+        form.Close()
+    End Sub
+End Class
