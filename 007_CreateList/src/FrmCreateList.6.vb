@@ -241,6 +241,8 @@ Partial Public NotInheritable Class FrmCreateList
                 dgvStatement.CurrentRow.Cells(ColValue2.Name).Tag = Nothing
             End If
         Else
+            ' Mono leaves the menu open over the dialog the item opens; it closes first, as in .NET.
+            cmsField.Close()
             ' Everything starts empty, so a cancelled dialog leaves FontID as "". The row is then
             ' left untouched apart from the cleared tag details.
             Dim FontID As String = ""

@@ -533,6 +533,8 @@ Public NotInheritable Class FrmGbSearch
             End If
         Else
             'Tag to field.table ITEM
+            ' Mono leaves the menu open over the dialog the item opens; it closes first, as in .NET.
+            cmsField.Close()
             Dim fieldID As String = ""
             Dim condID As String = ""
             Dim Value As String = ""
