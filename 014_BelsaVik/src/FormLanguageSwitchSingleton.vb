@@ -161,6 +161,8 @@ Public Class FormLanguageSwitchSingleton
         ' Items are re-added in the same count, so the old index still points to the same slot. A
         ' sorted list may reorder, so its selection is not restored.
         If combobox.Items.Count <= 0 Then Return
+        ' A bound list's items are its DataSource's rows, which .NET does not let the list change.
+        If combobox.DataSource IsNot Nothing Then Return
 
         Dim index As Integer = combobox.SelectedIndex
         ReloadItems(combobox.Name, combobox.Items, combobox.Items.Count, resources)

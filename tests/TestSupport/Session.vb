@@ -101,7 +101,13 @@ Public Module Session
 
     ''' <summary>Runs the screen's own handler of that name, as the event it handles would.</summary>
     Public Sub Raise(ByVal form As Object, ByVal handler As String, ByVal sender As Object, ByVal e As EventArgs)
-        Dim m = form.GetType.GetMethod(handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
+        Dim t = form.GetType
+        Dim m = t.GetMethod(handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
+        ' A private handler of the class the screen derives from is found on that class.
+        Do While m Is Nothing AndAlso t.BaseType IsNot Nothing
+            t = t.BaseType
+            m = t.GetMethod(handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
+        Loop
         Try
             m.Invoke(form, New Object() {sender, e})
         Catch ex As Reflection.TargetInvocationException
