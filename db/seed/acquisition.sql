@@ -261,3 +261,8 @@ insert into lib_bibinfo (bibid, title, author, lang, bibstatusid, mattypeid, pub
 insert into lib_bibleader (bibid, leader) values ('b00000100', '00000nam a2200000 a 4500');
 insert into lib_bibisbn (bibid, isbnissn, normalisbnissn, tagid) values ('b00000100', '9786160000024', '9786160000024', '020');
 insert into lib_item (itemid, barcode, bibid, callno, itemclassid, collectionid, itemstatusid, locationid, currentlocationid, controlstatus, price, copy, cirperiodflag, countcheckout, entrydate) values ('i00000100', 'ACQ0001', 'b00000100', 'Z186.T5 ว64', 1, '1', 1, 1, 1, 1, 280, 1, 0, 0, '25660101');
+
+-- Budget transaction types (Policy.INSERT_TRANSACTION): negflag 1 takes the amount off; inserttype
+-- 1 moves the real and the reserved balance, 2 the real one, 3 the reserved one.
+insert into lib_acqtransactiontype (tstypeid, tstypedetail, negflag, inserttype) values
+ (9, 'ตัดงบประมาณประมาณการ', 1, 3), (10, 'ตรวจรับ', 1, 2), (15, 'คืนงบประมาณ', 0, 3), (16, 'ตัดงบเพิ่ม', 1, 3), (17, 'ค่าใช้จ่ายเพิ่มเติม', 1, 1);

@@ -1,8 +1,9 @@
+-- acqtstid is numbered by the database where an insert gives none (as the program inserts new rows).
 CREATE TABLE lib_acqtransaction (
     acqitemid NUMBER,
     acqtstdate VARCHAR2(30),
     acqtstdocno VARCHAR2(255),
-    acqtstid NUMBER,
+    acqtstid INT AUTO_INCREMENT,
     acqtsttime VARCHAR2(30),
     balancestart NUMBER,
     bgsourceid NUMBER,
@@ -15,5 +16,6 @@ CREATE TABLE lib_acqtransaction (
     tempbalance NUMBER,
     tstypeid NUMBER,
     unitid NUMBER,
-    upid NUMBER
+    upid NUMBER,
+    KEY (acqtstid)
 );

@@ -1,3 +1,6 @@
 CREATE TABLE lib_acqtransactiontype (
-    tstypeid NUMBER
+    tstypeid NUMBER,
+    tstypedetail VARCHAR2(255),
+    negflag NUMBER,
+    inserttype NUMBER
 );
