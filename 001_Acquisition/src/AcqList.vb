@@ -10,7 +10,7 @@ Module AcqList
         {"ColRepeatNote", "repeat"}, {"ColComplete", "ToolTip"}, {"ColCompleteComment", "CompleteComment"}, {"ColitemTitle", "itemTitle|title"},
         {"ColISBN", "isbn"}, {"ColVDNAME", "publisher"}, {"ColYEAR", "year"}, {"ColEDITION", "edition"}, {"Colquantity", "quantity"},
         {"ColPRICE", "price"}, {"Coldiscount", "discount"}, {"Colnetprice", "netprice"}, {"Colusersuggest", "usersuggest"},
-        {"Coluser", "usersuggest"}, {"ColUSERSUGGEST", "usersuggest"}, {"Colunitname", "unitname"}, {"Colexpand", "expand"},
+        {"Coluser", "usersuggest"}, {"Colunitname", "unitname"}, {"Colexpand", "expand"},
         {"Colupid", "upid"}, {"Collocationid", "locationid"}, {"Colpatronid", "patronid"}, {"Colstatus", "pcsdetailthai"},
         {"Colprocessid", "processid"}, {"Colbookshop", "bookshopname"}, {"Colbookshopid", "bookshop"}, {"Collangcode", "langcode"}, {"ColFreq", "freqdesc"}, {"ColREGID", "regid"},
         {"Colbibid", "bibid"}, {"Colvdid", "vdid"}}

@@ -70,7 +70,7 @@ Partial Public Class UcNoReceiptOrder
                                 strSQL &= ",'" & objClass.ReTextToInsert(txtReceiptNo.Text) & "'"
                                 strSQL &= ")"
                                 cmd.CommandText = strSQL
-                                cmd.Parameters.Add(New OracleParameter("PRICE", dgvRow.Cells("ColInvoicePrice1").Value.ToString))
+                                cmd.Parameters.Add(New OracleParameter("PRICE", CDbl(dgvRow.Cells("ColInvoicePrice1").Value.ToString)))
                                 cmd.ExecuteNonQuery()
                                 cmd.Parameters.Clear()
                                 strSQL = "update lib_acqitem set"
@@ -78,6 +78,8 @@ Partial Public Class UcNoReceiptOrder
                                 strSQL &= " where acqitemid = " & it.ToString & ""
                                 cmd.CommandText = strSQL
                                 cmd.ExecuteNonQuery()
+                                ' The received copies, whose budget the cut detail shows after the save.
+                                rList.Add(it.ToString)
                             Else
                                 strSQL = "insert into lib_acqexamine(EXCDATE,EXCTIME,STATUS,INVID,ACQITEMID,NOTE,PRICE,EXCNO)"
                                 strSQL &= " values("
@@ -89,7 +91,7 @@ Partial Public Class UcNoReceiptOrder
                                 strSQL &= ",'" & objClass.ReTextToInsert(txtReceiptNo.Text) & "'"
                                 strSQL &= ")"
                                 cmd.CommandText = strSQL
-                                cmd.Parameters.Add(New OracleParameter("PRICE", dgvRow.Cells("ColInvoicePrice1").Value.ToString))
+                                cmd.Parameters.Add(New OracleParameter("PRICE", CDbl(dgvRow.Cells("ColInvoicePrice1").Value.ToString)))
                                 cmd.ExecuteNonQuery()
                                 cmd.Parameters.Clear()
                                 strSQL = "update lib_acqitem set"
@@ -102,14 +104,14 @@ Partial Public Class UcNoReceiptOrder
                         Next
 
                         'ตัดงบ
-                        strSQL = "select i.upid ,b.budgetid,uc.unitid,b.status"
+                        strSQL = "select i.upid ,b.budgetid,uc.unitid,b.status,uc.balance"
                         strSQL &= " ,b.startdate,b.enddate,b.LASTTRANSACDATE,b.LASTUSEDATE,b.usenewflag"
                         strSQL &= " from lib_acqitem i,lib_acqbudget b,lib_acqunit u,lib_acqunitpolicy uc "
                         strSQL &= " where i.acqitemid in (" & ItemID & ")"
                         strSQL &= " and i.upid = uc.upid"
                         strSQL &= " and uc.budgetid = b.budgetid"
                         strSQL &= " and uc.unitid = u.unitid"
-                        strSQL &= " group by  i.upid ,b.budgetid,uc.unitid,b.status"
+                        strSQL &= " group by  i.upid ,b.budgetid,uc.unitid,b.status,uc.balance"
                         strSQL &= " ,b.startdate,b.enddate,b.LASTTRANSACDATE,b.LASTUSEDATE,b.usenewflag "
 
                         Dim dt_UPID As New DataTable

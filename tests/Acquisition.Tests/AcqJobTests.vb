@@ -114,6 +114,65 @@ Public Class AcqJobTests
         Return asked
     End Function
 
+    ''' <summary>
+    ''' Takes suggestion sgid through A10 and A11 to an approved purchase order from vendor 1 (A12:
+    ''' approval document, approval, order); returns its title's acqbibid.
+    ''' </summary>
+    Private Function OrderTitle(sgid As String) As String
+        Dim acqbibid = SendSuggestion(sgid)
+        SelectForOrder(acqbibid)
+        Dim form = Open("waitorder")
+        ' The vendor the title is ordered from (a quotation's chosen vendor in the program).
+        db.Execute("update lib_acqitem set vdid = 1 where acqbibid = :b", New SQLParam(":b", acqbibid))
+        ' Approval document for the budget unit.
+        Dim apv = Field(Of UserControl)(form, "ucAPVResource")
+        Choose(Field(Of DataGridView)(apv, "dgvList"), "upid", "1")
+        Dim asked = Run("Yes", Sub() Session.Raise(apv, "CreateDocument", Nothing, EventArgs.Empty))
+        Assert.True(Scalar("select count(*) from lib_acqitem where acqbibid = :b and processid = 302 and vdid = 1", New SQLParam(":b", acqbibid)) <> "0", String.Join(" | ", asked))
+        Assert.Contains("FrmShowDocument", asked)
+        ' Approval: the approver approves every title of the document.
+        Dim tabs = Field(Of TabControl)(form, "tabApprove")
+        tabs.SelectedIndex = 1
+        asked = Run("OK", Sub() Session.Raise(form, "tabApprove_SelectedIndexChanged", tabs, EventArgs.Empty))
+        Assert.True(asked.Count = 0, String.Join(" | ", asked))
+        Dim doc = Field(Of UserControl)(form, "ucAPVDoc")
+        Dim approve = New Dictionary(Of String, Action(Of Form)) From {{"FrmApprove", Sub(d) Session.Raise(d, "BtnSave_Click", Nothing, EventArgs.Empty)}}
+        asked = Run("Yes", Sub() Session.Raise(doc, "Approve", Nothing, EventArgs.Empty), approve)
+        Assert.True(Scalar("select count(*) from lib_acqitem where acqbibid = :b and processid = 304", New SQLParam(":b", acqbibid)) <> "0", String.Join(" | ", asked))
+        ' Purchase order: the vendor's approved titles on one order, printed.
+        Dim sel = Field(Of TabControl)(form, "tabSelect")
+        asked = Run("OK", Sub() sel.SelectedIndex = 2)
+        Assert.True(asked.Count = 0, String.Join(" | ", asked))
+        Dim po = Field(Of UserControl)(form, "ucPO")
+        Dim vendors = Field(Of DataGridView)(po, "dgvPO")
+        Choose(vendors, "Colvdid1", "1")
+        Session.Raise(po, "dgvPO_SelectionChanged", vendors, EventArgs.Empty)
+        asked = Run("Yes", Sub() Session.Raise(po, "btnCreatePO_Click", Nothing, EventArgs.Empty))
+        Assert.True(Scalar("select count(*) from lib_acqitem where acqbibid = :b and processid = 601", New SQLParam(":b", acqbibid)) <> "0", String.Join(" | ", asked))
+        form.Close()
+        Return acqbibid
+    End Function
+
+    ''' <summary>Receives every ordered copy of the title on one receipt (A14); returns the messages.</summary>
+    Private Function ReceiveTitle(acqbibid As String, receiptNo As String) As List(Of String)
+        Dim form = Open("receipt")
+        Dim recp = Field(Of UserControl)(form, "recp1")
+        Dim grid = Field(Of DataGridView)(recp, "DgvReceipt")
+        Dim asked = Run("OK", Sub() Session.Raise(recp, "btnAdd_Click", Nothing, EventArgs.Empty))
+        ' The vendor's ordered copies.
+        Global.Acquisition.ComboValue.SelectValue(Field(Of ComboBox)(recp, "cmbVendor"), 1)
+        asked.AddRange(Run("OK", Sub() Session.Raise(recp, "cmbVendor_SelectionChangeCommitted", Nothing, EventArgs.Empty)))
+        Tick(grid, "Colacqbibid", acqbibid)
+        asked.AddRange(Run("OK", Sub() Session.Raise(recp, "btnAdd_Click", Nothing, EventArgs.Empty)))
+        Field(Of TextBox)(recp, "txtReceiptNo").Text = receiptNo
+        Field(Of TextBox)(recp, "txtINVCode").Text = "INV-" & receiptNo
+        ' No extra costs: the dialog that asks for them is cancelled.
+        Dim noExtra = New Dictionary(Of String, Action(Of Form)) From {{"DlgAddReceipt", Sub(d) d.DialogResult = DialogResult.Cancel}}
+        asked.AddRange(Run("Yes", Sub() Session.Raise(recp, "btnAdd_Click", Nothing, EventArgs.Empty), noExtra))
+        form.Close()
+        Return asked
+    End Function
+
     <Fact>
     Public Sub A01_DashboardCountsTheWaitingTasksAndOpensTheirScreens()
         Dim dash = DirectCast(Open("dashboard"), BelsaVik.ItfDash)
@@ -175,6 +234,62 @@ Public Class AcqJobTests
         Next
         Session.Answering("OK", Sub() Session.Raise(form, "btnActive_Click", Nothing, EventArgs.Empty))
         Assert.Equal("1|5", Scalar("select concat(concat(activestatus, '|'), orderid) from lib_acqrecprocess where processid = 5"))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub A12_ApprovedTitleIsOrderedFromItsVendorAndChargedToTheBudget()
+        Dim balance = CDec(Scalar("select balancetemp from lib_acqunitpolicy where upid = 1"))
+        Dim acqbibid = OrderTitle("5")
+        Assert.Equal(balance - 3 * 420D, CDec(Scalar("select balancetemp from lib_acqunitpolicy where upid = 1")))
+        Assert.Equal("3", Scalar("select count(*) from lib_acqitem i join lib_acqorderitem o on i.acqitemid = o.acqitemid join lib_acqorder r on o.orderid = r.orderid where i.acqbibid = :b and i.processid = 601 and r.vdid = 1", New SQLParam(":b", acqbibid)))
+    End Sub
+
+    <Fact>
+    Public Sub A14_OrderedCopiesReceivedOnTheirReceiptAndCharged()
+        Dim acqbibid = OrderTitle("8")
+        Dim asked = ReceiveTitle(acqbibid, "RC001")
+        Assert.True(asked.Take(2).SequenceEqual({"เลือกทรัพยากรที่ต้องการบันทึกผลการตรวจรับ", "โปรดระบุเลขที่ใบตรวจรับ"}), String.Join(" | ", asked))
+        Assert.True(Scalar("select count(*) from lib_acqexamine e join lib_acqitem i on e.acqitemid = i.acqitemid where e.excno = 'RC001' and i.acqbibid = :b and i.processid = 602", New SQLParam(":b", acqbibid)) = "1", String.Join(" | ", asked))
+        ' The copy's invoice price (shown as 2,400.00) is recorded and charged to the budget.
+        Assert.Equal("2400", Scalar("select e.price from lib_acqexamine e join lib_acqitem i on e.acqitemid = i.acqitemid where i.acqbibid = :b", New SQLParam(":b", acqbibid)))
+        Assert.Equal("-2400", Scalar("select realamount from lib_acqtransaction where tstypeid = 10 and acqitemid in (select acqitemid from lib_acqitem where acqbibid = :b)", New SQLParam(":b", acqbibid)))
+    End Sub
+
+    <Fact>
+    Public Sub A19_BudgetHistoryShowsTheReceivedTitlesCharge()
+        ReceiveTitle(OrderTitle("7"), "RC002")
+        Dim form = Open("transaction")
+        Dim asked = Session.Answering("OK", Sub() Session.Raise(form, "btnSearch_Click", Nothing, EventArgs.Empty))
+        Assert.Equal({"โปรดเลือกงบประมาณ"}, asked)
+        Dim pick = New Dictionary(Of String, Action(Of Form)) From {{"DlgSelectBudget2", Sub(d)
+                                                                                          Dim g = Field(Of DataGridView)(d, "tgvBudget")
+                                                                                          g.CurrentCell = g.Rows(0).Cells(0)
+                                                                                          Session.Raise(d, "btnOK_Click", Nothing, EventArgs.Empty)
+                                                                                      End Sub}}
+        Run("OK", Sub() Session.Raise(form, "btnSelect_Click", Nothing, EventArgs.Empty), pick)
+        asked = Run("OK", Sub() Session.Raise(form, "btnSearch_Click", Nothing, EventArgs.Empty))
+        Assert.True(Field(Of DataGridView)(form, "dgvBudget").Rows.Count > 0, String.Join(" | ", asked))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub A18_NewVendorSavedAfterItsMissingNameIsAskedFor()
+        Dim form = Open("Node7")
+        Dim page = Field(Of UserControl)(form, "page")
+        Dim fill = New Dictionary(Of String, Action(Of Form)) From {{"FrmAddVendor", Sub(d)
+                                                                                      Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                                                                      Session.Find(Of TextBox)(d, "txtNameThai").Text = "บริษัท หนังสือดี จำกัด"
+                                                                                      Session.Find(Of TextBox)(d, "txtNameEng").Text = "Good Books Co., Ltd."
+                                                                                      Session.Find(Of TextBox)(d, "txtContectName").Text = "คุณสมใจ"
+                                                                                      Session.Find(Of TextBox)(d, "txtVdcode").Text = "V0100"
+                                                                                      Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                                                                      If d.Visible Then d.Close()
+                                                                                  End Sub}}
+        Dim asked = Run("Yes", Sub() Session.Raise(page, "AddVendor", Nothing, EventArgs.Empty), fill)
+        Assert.Contains("โปรดระบุชื่อ (ภาษาไทย)", asked)
+        Assert.True(Scalar("select count(*) from lib_acqvendor where vdcode = 'V0100' and vendorflag = 1") = "1", String.Join(" | ", asked))
+        Assert.Contains(Field(Of DataGridView)(page, "dgvList").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("vdcode").Value) = "V0100")
         form.Close()
     End Sub
 
