@@ -1,9 +1,8 @@
--- acqtstid is numbered by the database where an insert gives none (as the program inserts new rows).
 CREATE TABLE lib_acqtransaction (
     acqitemid NUMBER,
     acqtstdate VARCHAR2(30),
     acqtstdocno VARCHAR2(255),
-    acqtstid INT AUTO_INCREMENT,
+    acqtstid NUMBER,
     acqtsttime VARCHAR2(30),
     balancestart NUMBER,
     bgsourceid NUMBER,
@@ -16,6 +15,5 @@ CREATE TABLE lib_acqtransaction (
     tempbalance NUMBER,
     tstypeid NUMBER,
     unitid NUMBER,
-    upid NUMBER,
-    KEY (acqtstid)
+    upid NUMBER
 );
