@@ -115,8 +115,12 @@ namespace Microsoft.Reporting.WinForms
         private void ShowPages()
         {
             _pagesPanel.SuspendLayout();
-            foreach (Control c in _pagesPanel.Controls) ((PictureBox)c).Image.Dispose();
+            // The old page boxes are disposed with their images: a box only taken out of the panel
+            // still had a paint pending (Mono), which drew a disposed image and ended the program.
+            var old = new Control[_pagesPanel.Controls.Count];
+            _pagesPanel.Controls.CopyTo(old, 0);
             _pagesPanel.Controls.Clear();
+            foreach (PictureBox c in old) { Image image = c.Image; c.Dispose(); image.Dispose(); }
             if (_pages != null)
             {
                 float zoom = Zoom();
