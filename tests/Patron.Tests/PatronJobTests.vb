@@ -310,7 +310,12 @@ Public Class PatronJobTests
         Assert.Equal(2, grid.Rows.Count)
         Session.WaitFor(Function() grid.Rows(1).Cells("colimage").Value IsNot Nothing)
         Session.Find(Of CheckBox)(form, "chkAll").Checked = True
+        Session.Errors.Clear()
         Session.Raise(form, "tscviewlot_Click", Nothing, EventArgs.Empty)
+        ' The cards are painted as the window shows them (a page image disposed too early ended the program).
+        form.Refresh()
+        Application.DoEvents()
+        Assert.Empty(Session.Errors)
         Assert.Equal(2, Session.Find(Of FlowLayoutPanel)(form, "FlowLayoutPanel1").Controls.OfType(Of PictureBox).Count)
         Dim printed As Integer = IO.Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile) & "/PDF").Length
         Session.Errors.Clear()
