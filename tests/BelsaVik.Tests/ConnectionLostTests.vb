@@ -1,12 +1,7 @@
 ''' <summary>
 ''' DbExecute's lost connection: the dialog FrmConLost tells why, its Retry reconnects and runs the
-''' call again. Alone in its collection, as it changes the shared DbConfig for a while.
+''' call again.
 ''' </summary>
-<CollectionDefinition("ConnectionLost", DisableParallelization:=True)>
-Public Class ConnectionLostCollection
-End Class
-
-<Collection("ConnectionLost")>
 Public Class ConnectionLostTests
 
     <Fact>
