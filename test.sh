@@ -3,8 +3,12 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build ElveRix.slnx -nologo -v q
-export ELVERIX_DB_RELOAD=1
 . stubs/env.sh
-# One test project at a time: they share the one database and its seeded patrons, items and officer.
-# A test that hangs (a message box nobody answers) is stopped and fails instead of holding CI.
-dotnet test ElveRix.slnx --no-build -nologo -v q -m:1 --blame-hang-timeout 10m --blame-hang-dump-type none
+# One test project at a time, each on the database loaded afresh: they share its seeded patrons,
+# items and officer. A test that hangs (a message box nobody answers) is stopped and fails.
+failed=0
+for project in tests/*.Tests/*.Tests.vbproj; do
+    ELVERIX_DB_RELOAD=1 bash stubs/mariadb/start.sh
+    dotnet test "$project" --no-build -nologo -v q --blame-hang-timeout 10m --blame-hang-dump-type none || failed=1
+done
+exit $failed
