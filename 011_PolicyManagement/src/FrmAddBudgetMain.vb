@@ -311,7 +311,7 @@ Public Class FrmAddBudgetMain
     Private Sub dgvBudgetSource_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles dgvBudgetSource.RowPrePaint
         ' ColNo is rewritten on every paint with the row's 1-based position, so the numbering
         ' follows removals and re-adds.
-        If Not Equals(dgvBudgetSource.Rows(e.RowIndex).Cells(0).Value, e.RowIndex + 1) Then dgvBudgetSource.Rows(e.RowIndex).Cells(0).Value = e.RowIndex + 1
+        If CStr(dgvBudgetSource.Rows(e.RowIndex).Cells(0).Value) <> CStr(e.RowIndex + 1) Then dgvBudgetSource.Rows(e.RowIndex).Cells(0).Value = e.RowIndex + 1
     End Sub
 #End Region
 

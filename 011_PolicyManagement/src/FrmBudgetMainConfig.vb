@@ -284,7 +284,7 @@ Public Class FrmBudgetMainConfig
     ''' column and why numbering stays 1..n after deletions.
     ''' </summary>
     Private Sub dgvMainBudget_RowPrePaint(sender As Object, e As DataGridViewRowPrePaintEventArgs) Handles dgvMainBudget.RowPrePaint
-        If Not Equals(dgvMainBudget.Rows(e.RowIndex).Cells(0).Value, e.RowIndex + 1) Then dgvMainBudget.Rows(e.RowIndex).Cells(0).Value = e.RowIndex + 1
+        If CStr(dgvMainBudget.Rows(e.RowIndex).Cells(0).Value) <> CStr(e.RowIndex + 1) Then dgvMainBudget.Rows(e.RowIndex).Cells(0).Value = e.RowIndex + 1
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click

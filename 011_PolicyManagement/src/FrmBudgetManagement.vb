@@ -501,7 +501,7 @@ Public Class FrmBudgetManagement
 
     Private Sub dgvSubbudget_RowPrePaint(sender As Object, e As DataGridViewRowPrePaintEventArgs) Handles dgvSubbudget.RowPrePaint
         ' Renumbers at paint time so the row numbers follow the current sort order.
-        If Not Equals(dgvSubbudget.Rows.Item(e.RowIndex).Cells(0).Value, e.RowIndex + 1) Then dgvSubbudget.Rows.Item(e.RowIndex).Cells(0).Value = e.RowIndex + 1
+        If CStr(dgvSubbudget.Rows.Item(e.RowIndex).Cells(0).Value) <> CStr(e.RowIndex + 1) Then dgvSubbudget.Rows.Item(e.RowIndex).Cells(0).Value = e.RowIndex + 1
     End Sub
 
     Private Sub msDetail_Click(sender As Object, e As EventArgs) Handles msDetail.Click

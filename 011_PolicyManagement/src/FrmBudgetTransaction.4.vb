@@ -187,7 +187,7 @@ Partial Public Class FrmBudgetTransaction
     ''' removal.
     ''' </summary>
     Private Sub dgvSubbudget_RowPrePaint(sender As Object, e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles dgvSubbudget.RowPrePaint
-        If Not Equals(dgvSubbudget.Rows(e.RowIndex).Cells(0).Value, e.RowIndex + 1) Then dgvSubbudget.Rows(e.RowIndex).Cells(0).Value = e.RowIndex + 1
+        If CStr(dgvSubbudget.Rows(e.RowIndex).Cells(0).Value) <> CStr(e.RowIndex + 1) Then dgvSubbudget.Rows(e.RowIndex).Cells(0).Value = e.RowIndex + 1
     End Sub
 
     ''' <summary>
@@ -483,7 +483,7 @@ Partial Public Class FrmBudgetTransaction
 
     Private Sub dgvAPV_RowPrePaint(sender As Object, e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles dgvAPV.RowPrePaint
         ' Same 1-based numbering for dgvAPV, in column 1.
-        If Not Equals(dgvAPV.Rows(e.RowIndex).Cells(1).Value, e.RowIndex + 1) Then dgvAPV.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
+        If CStr(dgvAPV.Rows(e.RowIndex).Cells(1).Value) <> CStr(e.RowIndex + 1) Then dgvAPV.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
     End Sub
 
     ''' <summary>

@@ -244,7 +244,7 @@ Partial Public Class FrmInvoice
         Dim dgv As DataGridView = CType(sender, DataGridView)
         ' Each repaint writes the 1-based row number into the cell at column index 1, so that
         ' column always shows display order rather than stored data.
-        If Not Equals(dgv.Rows(e.RowIndex).Cells(1).Value, e.RowIndex + 1) Then dgv.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
+        If CStr(dgv.Rows(e.RowIndex).Cells(1).Value) <> CStr(e.RowIndex + 1) Then dgv.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
     End Sub
     Private Sub DataGridView_CellMouseDown(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dgvData.CellMouseDown
         If e.RowIndex = -1 OrElse e.ColumnIndex = -1 Then Exit Sub

@@ -134,7 +134,7 @@ Partial Public Class FrmPOAcqMain
     ''' </summary>
     Private Sub datagridview_RowPrePaint(sender As Object, e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles dgvUnSelectMattype.RowPrePaint, dgvSelectedMatType.RowPrePaint, dgvUnSelectLang.RowPrePaint, dgvSelectedLang.RowPrePaint, dgvPriority.RowPrePaint, dgvAcqPosition.RowPrePaint, dgvUnselectStatus.RowPrePaint, dgvSelectedStatus.RowPrePaint, dgvSelectedSugPosition.RowPrePaint, dgvDocList.RowPrePaint, dgvESuggest.RowPrePaint
         Dim dgv As DataGridView = DirectCast(sender, DataGridView)
-        If Not Equals(dgv.Rows(e.RowIndex).Cells(1).Value, e.RowIndex + 1) Then dgv.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
+        If CStr(dgv.Rows(e.RowIndex).Cells(1).Value) <> CStr(e.RowIndex + 1) Then dgv.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
     End Sub
 
     ''' <summary>

@@ -185,7 +185,7 @@ Public Class FrmPOCirDDSetPriority
         ' Runs on every paint and overwrites column 0 with the 1-based row position, so the level
         ' id follows the row's place in the grid, not the id it was loaded with. The row at index
         ' 2 becomes level 3, and this number is what UpdatePriority saves as ddlevelid.
-        If Not Equals(dgv.Rows(e.RowIndex).Cells(0).Value, e.RowIndex + 1) Then dgv.Rows(e.RowIndex).Cells(0).Value = e.RowIndex + 1
+        If CStr(dgv.Rows(e.RowIndex).Cells(0).Value) <> CStr(e.RowIndex + 1) Then dgv.Rows(e.RowIndex).Cells(0).Value = e.RowIndex + 1
     End Sub
 
     Private Sub txtTime_KeyDown(sender As Object, e As KeyEventArgs) Handles txtTime.KeyDown

@@ -223,7 +223,7 @@ Public Class FrmPOLocation
         ' This handler serves all three grids. It writes the 1-based row number into the cell at
         ' index 1, the numbering column in each grid; for example, row index 0 shows 1. Moving
         ' that column moves the numbers with it.
-        If Not Equals(DataGridView.Rows(e.RowIndex).Cells(1).Value, e.RowIndex + 1) Then DataGridView.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
+        If CStr(DataGridView.Rows(e.RowIndex).Cells(1).Value) <> CStr(e.RowIndex + 1) Then DataGridView.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
     End Sub
 
     Private Sub tsbAddLocation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbAddLocation.Click

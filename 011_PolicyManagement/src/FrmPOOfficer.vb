@@ -41,7 +41,7 @@ Public Class FrmPOOfficer
         ' Row numbers are rewritten on every paint, so they follow the current display order: the
         ' first visible row shows 1, the fifth shows 5, even after sorting. Cells(1) is the number
         ' column in all three grids, so adding a column before it breaks the numbering.
-        If Not Equals(grid.Rows(e.RowIndex).Cells(1).Value, e.RowIndex + 1) Then grid.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
+        If CStr(grid.Rows(e.RowIndex).Cells(1).Value) <> CStr(e.RowIndex + 1) Then grid.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
     End Sub
     Private Sub tsbreload_Click(sender As System.Object, e As System.EventArgs) Handles tsbreload.Click
         ' Officers are reloaded without a group argument, so a list filtered by a clicked group is

@@ -600,7 +600,7 @@ Public Class FrmUnitConfig
     Private Sub dgvBudgetSource_RowPrePaint(sender As Object, e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles dgvBudgetSource.RowPrePaint
         ' Numbering is rewritten on every paint, so it stays 1..n after rows are removed or
         ' re-added at the end.
-        If Not Equals(dgvBudgetSource.Rows(e.RowIndex).Cells(0).Value, e.RowIndex + 1) Then dgvBudgetSource.Rows(e.RowIndex).Cells(0).Value = e.RowIndex + 1
+        If CStr(dgvBudgetSource.Rows(e.RowIndex).Cells(0).Value) <> CStr(e.RowIndex + 1) Then dgvBudgetSource.Rows(e.RowIndex).Cells(0).Value = e.RowIndex + 1
     End Sub
 
     Private Sub dgvBudgetSource_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvBudgetSource.CellClick

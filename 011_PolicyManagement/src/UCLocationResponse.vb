@@ -114,7 +114,7 @@ Public Class UCLocationResponse
     End Function
 
     Private Sub dgvResponse_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles dgvResponse.RowPrePaint
-        If Not Equals(dgvResponse.Rows(e.RowIndex).Cells(0).Value, e.RowIndex + 1) Then dgvResponse.Rows(e.RowIndex).Cells(0).Value = e.RowIndex + 1
+        If CStr(dgvResponse.Rows(e.RowIndex).Cells(0).Value) <> CStr(e.RowIndex + 1) Then dgvResponse.Rows(e.RowIndex).Cells(0).Value = e.RowIndex + 1
     End Sub
 
     Private Sub dgvLocation_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvLocation.SelectionChanged
@@ -124,7 +124,7 @@ Public Class UCLocationResponse
     End Sub
 
     Private Sub dgvLocation_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles dgvLocation.RowPrePaint
-        If Not Equals(dgvLocation.Rows(e.RowIndex).Cells(0).Value, e.RowIndex + 1) Then dgvLocation.Rows(e.RowIndex).Cells(0).Value = e.RowIndex + 1
+        If CStr(dgvLocation.Rows(e.RowIndex).Cells(0).Value) <> CStr(e.RowIndex + 1) Then dgvLocation.Rows(e.RowIndex).Cells(0).Value = e.RowIndex + 1
     End Sub
 
 

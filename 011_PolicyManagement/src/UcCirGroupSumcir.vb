@@ -11,7 +11,7 @@ Public Class UcCirGroupSumcir
     Private Sub datagridview_RowPrePaint(ByVal sender As Object, ByVal e As DataGridViewRowPrePaintEventArgs) _
  Handles dgvItemClass.RowPrePaint, dgvItemclassGroup.RowPrePaint
         Dim dgv As DataGridView = DirectCast(sender, DataGridView)
-        If Not Equals(dgv.Rows(e.RowIndex).Cells(1).Value, e.RowIndex + 1) Then dgv.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
+        If CStr(dgv.Rows(e.RowIndex).Cells(1).Value) <> CStr(e.RowIndex + 1) Then dgv.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
     End Sub
     Private Sub dgvItemClass_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvItemClass.CellDoubleClick
         If e.RowIndex = -1 OrElse e.ColumnIndex = -1 Then Exit Sub

@@ -35,7 +35,7 @@ Public Class UcCirMailList
         Dim dgv As DataGridView = DirectCast(sender, DataGridView)
         ' Column 1 is numbered from the display position on every paint, so it stays in step after
         ' sorting; load_email only leaves it blank.
-        If Not Equals(dgv.Rows(e.RowIndex).Cells(1).Value, e.RowIndex + 1) Then dgv.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
+        If CStr(dgv.Rows(e.RowIndex).Cells(1).Value) <> CStr(e.RowIndex + 1) Then dgv.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
     End Sub
 
 

@@ -47,7 +47,7 @@ Public Class UcCirMailListLoc
     ''' </summary>
     Private Sub dgvEmail_RowPrePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles dgvEmail.RowPrePaint, dgvsmtp.RowPrePaint
         Dim thisGrid As DataGridView = DirectCast(sender, DataGridView)
-        If Not Equals(thisGrid.Rows(e.RowIndex).Cells(1).Value, e.RowIndex + 1) Then thisGrid.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
+        If CStr(thisGrid.Rows(e.RowIndex).Cells(1).Value) <> CStr(e.RowIndex + 1) Then thisGrid.Rows(e.RowIndex).Cells(1).Value = e.RowIndex + 1
     End Sub
 
  
