@@ -658,14 +658,16 @@ Public NotInheritable Class FrmItem
         e.Window.Message = "Check the barcode ..."
         ' Both checks are repeated here because the Enter check in txtBarcode_KeyDown only warns
         ' and can be skipped.
+        ' The messages are shown on the form's thread (Mono's WinForms fails when Loading's worker
+        ' thread opens a window).
         If p.txtBarcode = "" Then
-            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", formID, 6, "1") + vbNewLine + getMessage("โปรดระบุบาร์โค๊ด"), _
-                                "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Me.Invoke(New MethodInvoker(Sub() MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", formID, 6, "1") + vbNewLine + getMessage("โปรดระบุบาร์โค๊ด"), _
+                                "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)))
             e.Result = False
             Return
         ElseIf isExistBarcode(_itemid, p.txtBarcode) = True Then
-            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", formID, 6, "2") + vbNewLine + getMessage("รหัสบาร์โค้ดซ้ำ"), _
-                                "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Me.Invoke(New MethodInvoker(Sub() MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", formID, 6, "2") + vbNewLine + getMessage("รหัสบาร์โค้ดซ้ำ"), _
+                                "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)))
             e.Result = False
             Return
         End If
