@@ -154,6 +154,23 @@ Public Class CirJobTests
         co.Close()
     End Sub
 
+    <Fact>
+    Public Sub ATitleHoldTakesTheFirstCopyReturned()
+        Lend("6001-1", "1001", 5, 2)
+        Dim form = Session.OpenFromMenu(menu, "mnuHold")
+        Ask("Yes", Sub()
+                       Enter(form, "txtPatroncode", "P1002")
+                       Enter(form, "txtBibID", "6001")
+                   End Sub)
+        form.Close()
+        Assert.Equal("1", Scalar("select count(*) from lib_ciritemhold where bibid = '6001' and userid = 1002 and holdtype = 1 and holdstatus = 0"))
+        Dim ret = Session.OpenFromMenu(menu, "mnuCheckIN")
+        Ask("No", Sub() Enter(ret, "txtbarcode", "CIR0001"))
+        ret.Close()
+        Assert.Equal("1 6001-1", Scalar("select concat(holdstatus, ' ', itemid) from lib_ciritemhold where bibid = '6001' and userid = 1002 and holdtype = 1"))
+        Assert.Equal("5", Scalar("select itemstatusid from lib_item where itemid = '6001-1'"))
+    End Sub
+
     ''' <summary>An active copy hold of the patron on the item, first in its queue.</summary>
     Private Function HoldOn(itemid As String, userid As String) As String
         Dim holdid = Scalar("select lib_ciritemhold_seq.nextval from dual")
