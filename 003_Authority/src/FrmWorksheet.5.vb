@@ -368,14 +368,11 @@ Partial Public Class FrmWorksheet
                            , MessageBoxIcon.Warning)
                         End Try
                     Case "400" To "499"
-                        ' UF rows also store the type ID and tag so the raw value can be converted
-                        ' again later.
+                        ' The grid has four columns: Mono throws on values past them (.NET dropped them).
                         dgvHeadingView.Rows.Add("", _
                                                 "UF", _
                                                 FCCV.ConvertToAuthHeading(wRow.Cells(3).Value.ToString, AuthorityTypeID, wRow.Cells(0).Value.ToString), _
-                                                  wRow.Cells(3).Value.ToString, _
-                                                  AuthorityTypeID, _
-                                                  wRow.Cells(0).Value.ToString)
+                                                  wRow.Cells(3).Value.ToString)
 
                     Case "500" To "599"
                         Try

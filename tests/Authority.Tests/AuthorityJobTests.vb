@@ -105,6 +105,57 @@ Public Class AuthorityJobTests
     End Sub
 
     <Fact>
+    Public Sub U02_AChangedHeadingIsCarriedIntoItsLinkedBibRecords()
+        Dim heading = Unique("Moles")
+        Dim id = NewSubject("$a" & heading)
+        Dim bib = TestSupport.AddBib("245|10|$aThe mole", "650|#0|$a" & heading)
+        db.Execute("update lib_bibdirdf set authlink=:a where bibid=:b and tagid='650'", New SQLParam(":a", id), New SQLParam(":b", bib))
+        Dim worksheet = OpenRecord(id)
+        Session.WaitFor(Function() Grid(worksheet, "dgvLinkBIB").Rows.Count = 1)
+        Dim field = Grid(worksheet, "dgvWorkSheet").Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Content").Value) = "$a" & heading)
+        field.Cells("Content").Value = "$a" & heading & "$xAnatomy"
+        Session.Answering("OK", Sub() Session.Raise(worksheet, "btnSaveRecord_Click", Nothing, EventArgs.Empty))
+        Assert.Equal(ChrW(31) & "a" & heading & ChrW(31) & "xAnatomy", Scalar("select subfield from lib_bibdirdf where bibid=:b and tagid='650'", New SQLParam(":b", bib)).TrimEnd(ChrW(30)))
+        worksheet.Close()
+    End Sub
+
+    <Fact>
+    Public Sub U02_DeletingARecordCountsAndRemovesItsBibLinks()
+        Dim heading = Unique("Voles")
+        Dim id = NewSubject("$a" & heading)
+        Dim bib = TestSupport.AddBib("245|10|$aThe vole", "650|#0|$a" & heading)
+        db.Execute("update lib_bibdirdf set authlink=:a where bibid=:b and tagid='650'", New SQLParam(":a", id), New SQLParam(":b", bib))
+        Dim worksheet = OpenRecord(id)
+        Session.WaitFor(Function() Grid(worksheet, "dgvLinkBIB").Rows.Count = 1)
+        Dim asked = Session.Answering("Yes", Sub() Session.Raise(worksheet, "btnDeleteRecord_Click", Nothing, EventArgs.Empty))
+        Assert.Equal(2, asked.Count)
+        Assert.Contains(" 1 ", asked(0))
+        Assert.Equal("0", Scalar("select authstatus from lib_authmain where authid=:a", New SQLParam(":a", id)))
+        Assert.Equal("0", Scalar("select count(*) from lib_bibdirdf where bibid=:b and tagid='650'", New SQLParam(":b", bib)))
+        worksheet.Close()
+    End Sub
+
+    <Fact>
+    Public Sub U02_ASeeReferenceBecomesARecordThatPointsToTheHeading()
+        Dim heading = Unique("Shrews")
+        Dim see = "$a" & Unique("Soricidae")
+        Dim id = NewSubject("$a" & heading)
+        Dim worksheet = OpenRecord(id)
+        Dialogs.WithDialog(Of Authority.AuthFrmManage4xx2)(Sub() Session.Raise(worksheet, "Button2_Click", Nothing, EventArgs.Empty),
+            Sub(d)
+                Session.Find(Of TextBox)(d, "txtAddSee").Text = see
+                Session.Answering("OK", Sub() Session.Raise(d, "Button1_Click", Nothing, EventArgs.Empty))
+                Session.Raise(d, "btnOK_Click", Nothing, EventArgs.Empty)
+            End Sub)
+        Assert.Contains(Grid(worksheet, "dgvWorkSheet").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("TagID").Value) = "450" AndAlso CStr(r.Cells("Content").Value) = see)
+        Session.Answering("OK", Sub() Session.Raise(worksheet, "btnSaveRecord_Click", Nothing, EventArgs.Empty))
+        Dim seeRec = db.GetRows("select authid, seestatus, seeid from lib_authmain where authviewcatalog=:s", New SQLParam(":s", see))
+        Assert.Equal(1, seeRec.Rows.Count)
+        Assert.Equal({"1", id}, {seeRec.Rows(0)("seestatus").ToString, seeRec.Rows(0)("seeid").ToString})
+        worksheet.Close()
+    End Sub
+
+    <Fact>
     Public Sub U03_SearchFindsHeadingsByWordsAndAsksForAKeyword()
         Dim heading = Unique("Hedgehogs")
         Dim id = NewSubject("$a" & heading & "$xFood")
@@ -231,6 +282,20 @@ Public Class AuthorityJobTests
         Assert.Equal(1, again.Rows.Count)
         dialog.Close()
         uc.Close()
+    End Sub
+
+    <Fact>
+    Public Sub U07_AMissingLocalHeadingIsCreatedAsAnIncompleteRecordWithoutItsFinalPeriod()
+        Dim heading = Unique("Shrews")
+        Dim lookup = HeadingLookup()
+        Dim dialog = lookup.getForm("650", "", "2", "", "BIB", "MARC")
+        dialog.Show()
+        Dim bar = Session.Find(Of ToolStrip)(dialog, "ToolStrip1")
+        CType(bar.Items("txtSearchAuth"), ToolStripTextBox).Text = "$a" & heading & "."
+        Assert.Single(Session.Answering("OK", Sub() CType(bar.Items("tsbSearchAuth1"), ToolStripButton).PerformClick()))
+        Assert.Equal("$a" & heading, lookup.ReturnAuth)
+        Assert.Equal("1", Scalar("select authstatus from lib_authmain where authid=:a and authtag='150'", New SQLParam(":a", lookup.ReturnAuthID)))
+        dialog.Close()
     End Sub
 
     <Fact>

@@ -46,19 +46,19 @@ Namespace authservice
         End Sub
         
         Public Function HelloWorld() As String Implements authservice.WebServiceSoap.HelloWorld
-            Return MyBase.Channel.HelloWorld
+            Return Unposted(Function() Channel.HelloWorld)
         End Function
         
         Public Function SearchAuth(ByVal keyword As String, ByVal auth_tag As String, ByVal auth_type As String, ByVal search_flag As String, ByVal subfieldcode As String) As System.Data.DataTable Implements authservice.WebServiceSoap.SearchAuth
-            Return MyBase.Channel.SearchAuth(keyword, auth_tag, auth_type, search_flag, subfieldcode)
+            Return Unposted(Function() Channel.SearchAuth(keyword, auth_tag, auth_type, search_flag, subfieldcode))
         End Function
         
         Public Function SearchAuthExactly(ByVal keyword As String, ByVal auth_tag As String, ByVal auth_type As String, ByVal search_flag As String, ByVal subfieldcode As String) As System.Data.DataTable Implements authservice.WebServiceSoap.SearchAuthExactly
-            Return MyBase.Channel.SearchAuthExactly(keyword, auth_tag, auth_type, search_flag, subfieldcode)
+            Return Unposted(Function() Channel.SearchAuthExactly(keyword, auth_tag, auth_type, search_flag, subfieldcode))
         End Function
         
         Public Function ShowLCSH(ByVal auth_id As String) As System.Data.DataTable Implements authservice.WebServiceSoap.ShowLCSH
-            Return MyBase.Channel.ShowLCSH(auth_id)
+            Return Unposted(Function() Channel.ShowLCSH(auth_id))
         End Function
         
         ''' <summary>
@@ -66,15 +66,30 @@ Namespace authservice
         ''' digit.
         ''' </summary>
         Public Function Generate_Authority(ByVal auth_type As String, ByVal auth_tag As String, ByVal indc1 As String, ByVal indc2 As String, ByVal auth_content As String, ByVal see_status As String, ByVal leader As String, ByVal _008 As String, ByVal gen_accessory As Boolean) As String Implements authservice.WebServiceSoap.Generate_Authority
-            Return MyBase.Channel.Generate_Authority(auth_type, auth_tag, indc1, indc2, auth_content, see_status, leader, _008, gen_accessory)
+            Return Unposted(Function() Channel.Generate_Authority(auth_type, auth_tag, indc1, indc2, auth_content, see_status, leader, _008, gen_accessory))
         End Function
         
         Public Function SearchByID(ByVal auth_id As String) As System.Data.DataTable Implements authservice.WebServiceSoap.SearchByID
-            Return MyBase.Channel.SearchByID(auth_id)
+            Return Unposted(Function() Channel.SearchByID(auth_id))
         End Function
         
         Public Function ReSyntatic(ByVal view_catalog As String) As String Implements authservice.WebServiceSoap.ReSyntatic
-            Return MyBase.Channel.ReSyntatic(view_catalog)
+            Return Unposted(Function() Channel.ReSyntatic(view_catalog))
+        End Function
+        
+        ''' <summary>
+        ''' Calls the service with no synchronization context on the calling thread: Mono's HTTP client
+        ''' posts its completions to the WinForms context, which a call made on the UI thread blocks until
+        ''' it times out.
+        ''' </summary>
+        Private Function Unposted(Of T)(ByVal operation As System.Func(Of T)) As T
+            Dim context As System.Threading.SynchronizationContext = System.Threading.SynchronizationContext.Current
+            System.Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
+            Try
+                Return operation()
+            Finally
+                System.Threading.SynchronizationContext.SetSynchronizationContext(context)
+            End Try
         End Function
     End Class
 End Namespace
