@@ -453,7 +453,9 @@ Partial Public Class FrmPTRenew
             ' "--/--/--" is the placeholder Clear sets when no current expiry is loaded, so the
             ' comparison is skipped.
             If txtexpiredate.Text <> "--/--/--" Then
-                If CDate(txtexpiredate.Text) > dtpSetExpire.Value Then
+                ' The loaded patron's date, not the box's long date: Mono writes Thai long dates
+                ' without month names, which cannot be read back.
+                If CDate(Dates.DateTime.to_ShortDate(user.UserExpireDate)) > dtpSetExpire.Value Then
                     If MessageBox.Show(getMessage("วันหมดอายุสมาชิกเดิม มากกว่า ที่กำหนดใหม่ ต้องการเปลี่ยนแปลงหรือไม่"), "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                         Exit Sub
                     End If

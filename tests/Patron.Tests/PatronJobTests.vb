@@ -129,7 +129,7 @@ Public Class PatronJobTests
 
     <Fact>
     Public Sub RenewingOnePatronSetsTheNewExpiryAndStatus()
-        db.Execute("update lib_ptuser set userstatus = 2, expiredate = '25610101' where userid = 1003")
+        db.Execute("update lib_ptuser set userstatus = 2, expiredate = '25611214' where userid = 1003")
         ' Circulation opens the renewal of one patron through ItfPatronRenew.
         Dim renew = CType(Activator.CreateInstance(GetType(Patron.FrmPTRenew)), BelsaVik.ItfPatronRenew)
         Dim form As Form = renew.getForm("1003")
