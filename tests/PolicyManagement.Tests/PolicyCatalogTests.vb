@@ -35,7 +35,7 @@ Partial Public Class PolicyJobTests
             floor.Close()
         Next
         Session.Raise(form, "tscFLocation_SelectionChangeCommitted", Nothing, EventArgs.Empty)
-        Assert.Single(Session.Find(Of DataGridView)(form, "dgvFloor").Rows.Cast(Of DataGridViewRow), Function(r) r.Cells.Cast(Of DataGridViewCell).Any(Function(c) CStr(c.Value) = name))
+        Assert.Single(Session.Find(Of DataGridView)(form, "dgvFloor").Rows.Cast(Of DataGridViewRow), Function(r) r.Cells.Cast(Of DataGridViewCell).Any(Function(c) Convert.ToString(c.Value) = name))
         form.Close()
     End Sub
 

@@ -1,0 +1,76 @@
+Imports BelsaVik
+Imports BelsaVik.Database
+
+''' <summary>Budget lending and transfer (M19), through the screen's own dialogs.</summary>
+Partial Public Class PolicyJobTests
+
+    ''' <summary>All nodes of a tree, depth first.</summary>
+    Private Iterator Function Nodes(tree As TreeView) As IEnumerable(Of TreeNode)
+        For Each n In All(tree.Nodes)
+            Yield n
+        Next
+    End Function
+
+    <Fact>
+    Public Sub M19_ABudgetIsTransferredOnceTransferIsAllowedAndAFileAttached()
+        db.Execute("update lib_acqunitpolicy set transferflag=1 where upid=2")
+        Dim before = Val(Scalar("select balance from lib_acqunitpolicy where upid=2"))
+        Dim transfers = Val(Scalar("select count(*) from lib_acqtransfer where tnfamount=1000"))
+        Dim form = Open("mnuTransaction")
+        Dim tree = Session.Find(Of TreeView)(form, "trvBudget")
+        tree.SelectedNode = Nodes(tree).First(Function(n) CStr(n.Tag) = "1")
+        Assert.Single(Session.Answering("OK", Sub() Item(form, "tsbNewTransfer").PerformClick()))
+        Session.Find(Of CheckBox)(form, "ckbTransfer").Checked = True
+        Dim approval = IO.Path.Combine(IO.Path.GetTempPath, "approval.docx")
+        IO.File.WriteAllText(approval, "approved")
+        Dim filled = False, picked = False, saved = False
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                   If TypeOf f Is PolicyManagement.FrmSelectBudget AndAlso Not picked Then
+                                       picked = True
+                                       Dim units = Session.Find(Of TreeView)(f, "trvBudget")
+                                       units.SelectedNode = Nodes(units).First(Function(n) CStr(n.Tag) = "2")
+                                       f.BeginInvoke(Sub() Session.Find(Of Button)(f, "btnOK").PerformClick())
+                                       Return
+                                   ElseIf TypeOf f Is PolicyManagement.FrmBudgetTransferDialog AndAlso Not filled Then
+                                       filled = True
+                                       Session.Find(Of TextBox)(f, "txtTransferMoney").Text = "1000"
+                                       Session.Raise(f, "txtTransferMoney_Leave", Nothing, EventArgs.Empty)
+                                       Session.Find(Of TextBox)(f, "txtPath").Text = approval
+                                       f.BeginInvoke(Sub() Session.Find(Of Button)(f, "btnSelectBudget").PerformClick())
+                                       Return
+                                   ElseIf TypeOf f Is PolicyManagement.FrmBudgetTransferDialog AndAlso Not saved AndAlso Session.Find(Of TextBox)(f, "txtToCODE").Text = "SCI" Then
+                                       saved = True
+                                       Session.Raise(f, "btnSave_Click", Nothing, EventArgs.Empty)
+                                       Return
+                                   End If
+                               Next
+                           End Sub
+        ' The confirmation is answered Yes, the offer to print the transfer No; the save that shows
+        ' them runs inside the first timer's tick, so a second timer answers.
+        Dim answers As New Timer With {.Interval = 200}
+        AddHandler answers.Tick, Sub()
+                                     For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType.FullName.Contains("MessageBox")).ToList
+                                         Dim text = CStr(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
+                                         Dim answer = If(text.Contains("พิมพ์"), "No", "Yes")
+                                         f.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = answer).PerformClick()
+                                     Next
+                                 End Sub
+        t.Start()
+        answers.Start()
+        Try
+            Item(form, "tsbNewTransfer").PerformClick()
+        Finally
+            t.Stop()
+            answers.Stop()
+        End Try
+        Assert.Equal(transfers + 1, Val(Scalar("select count(*) from lib_acqtransfer where tnfamount=1000")))
+        Assert.True(Val(Scalar("select balance from lib_acqunitpolicy where upid=2")) >= before + 1000)
+        Dim document = Scalar("select max(tnfid) from lib_acqtransfer") & ".docx"
+        Assert.Equal("2", Scalar("select count(*) from lib_acqtransaction where acqtstdocno=:d", New SQLParam(":d", document)))
+        Assert.Equal("approved", New Net.WebClient().DownloadString("http://127.0.0.1/acquisition/approve/transfer/" & document))
+        Assert.Contains(Session.Find(Of DataGridView)(form, "dgvBudget").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ColDOC").Value) = document.Substring(0, 6))
+        form.Close()
+    End Sub
+End Class
