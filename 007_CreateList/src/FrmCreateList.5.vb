@@ -389,11 +389,11 @@ Partial Public NotInheritable Class FrmCreateList
             Case CreateListType.Authority
                 Dim ASM As Reflection.Assembly = System.Reflection.Assembly.LoadFrom(My.Application.Info.DirectoryPath & "\Authority\Authority.exe")
 
-                Dim TYP As System.Type = ASM.GetType(ASM.GetName().Name & ".frmWorksheet")
+                Dim TYP As System.Type = ASM.GetType(ASM.GetName().Name & ".FrmWorksheet")
 
-                ' This form is created through a constructor that takes one string. It is shown
-                ' modeless and without an interface check.
-                Dim Instance As Form = DirectCast(Activator.CreateInstance(TYP, "Messsage from WindowsApp2 to WindowsApp3"), Form)
+                ' The authority worksheet opens the row's record (the list's key, authid) for
+                ' editing. It is shown modeless and without an interface check.
+                Dim Instance As Form = DirectCast(Activator.CreateInstance(TYP, "edit", dgvRecord.CurrentRow.Cells(1).Value.ToString, False), Form)
                 Instance.Show()
 
         End Select
