@@ -169,8 +169,13 @@ Partial Public NotInheritable Class FrmMarcEditor
         ind2 = If(tagid <= "009", "", If(ind2 = "", "#", ind2.Replace(" ", "#")))
         ' The line value goes into ColLine, which the Check functions use to leave out the row
         ' being edited.
+        ' Mono begins the edit (EditOnEnter) of a focused grid's first new row before the row holds
+        ' its values, and EndEdit wrote that empty editor into the tag: the row is added unedited.
+        Dim editMode As DataGridViewEditMode = dgvWorkSheet.EditMode
+        dgvWorkSheet.EditMode = DataGridViewEditMode.EditProgrammatically
         dgvWorkSheet.Rows.Add(tagid, ind1, ind2, data, authid, line)
         dgvWorkSheet.EndEdit()
+        dgvWorkSheet.EditMode = editMode
 
         ' When the setting is on, rows are ordered by tag and then by line number after every add.
         If LocalSettings.Default.WorksheetSort Then

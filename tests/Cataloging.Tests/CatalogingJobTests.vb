@@ -114,9 +114,13 @@ Public Class CatalogingJobTests
         Dim title As String = "การทำรายการ " & Guid.NewGuid.ToString("N").Substring(0, 6)
         SetField(grid, "245", "$a" & title & " /$cสมชาย ใจดี")
         SetField(grid, "100", "$aสมชาย ใจดี")
+        ' Saved from the worksheet being typed in, it reloads as stored: 001 holds the new bib id
+        grid.Focus()
         Dim asked = Session.Answering("OK", Sub() Run(editor, "mnuEditor_MenuSaveRecord"))
         Dim bibid As String = CType(editor, BelsaVik.ItfMarcEditor).BibID
         Assert.True(bibid.StartsWith("b"), String.Join(" | ", asked))
+        Assert.Empty(asked)
+        Assert.Equal(bibid, CStr(grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColTag").Value) = "001").Cells("ColData").Value))
         Assert.Equal("1", Scalar("select count(*) from lib_bibleader where bibid=:b", New SQLParam(":b", bibid)))
         Assert.Contains(title, Scalar("select subfield from lib_bibdirdf where bibid=:b and tagid='245'", New SQLParam(":b", bibid)))
         ' The save updates the search index: the title heading posts to the new record.
