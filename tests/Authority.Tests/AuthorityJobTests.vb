@@ -208,6 +208,40 @@ Public Class AuthorityJobTests
     End Sub
 
     <Fact>
+    Public Sub U04_AnEditedCategorysPictureIsUploadedToTheFileServer()
+        Dim name = Unique("Birds")
+        Dim tree = Session.OpenFromMenu(menu, "mnuCategory")
+        Dialogs.WithDialog(Of Authority.FrmManageCate)(Sub() Session.Raise(tree, "tsbNewCate_Click", Nothing, EventArgs.Empty),
+            Sub(d)
+                Session.Find(Of TextBox)(d, "txtCateNameThai").Text = name
+                Session.Raise(d, "btnOK_Click", Nothing, EventArgs.Empty)
+            End Sub)
+        Dim cates = Grid(tree, "dgvCategory")
+        Dim cate = cates.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("cate_name").Value) = name)
+        Dim id = CStr(cate.Cells("cate_id").Value)
+        Dim picture = IO.Path.Combine(IO.Path.GetTempPath, name & ".png")
+        Using bmp As New Drawing.Bitmap(8, 8), g = Drawing.Graphics.FromImage(bmp)
+            g.Clear(Drawing.Color.FromArgb(New Random().Next(&HFFFFFF) Or &HFF000000))
+            bmp.Save(picture, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Dialogs.WithDialog(Of Authority.FrmManageCate)(Sub() Click(tree, "dgvCategory_CellClick", cates, cates.Columns(3).Name, cate.Index),
+            Sub(d)
+                Session.Answering("Open", Sub() Session.Raise(d, "btnOpenFile_Click", Nothing, EventArgs.Empty), picture)
+                Session.Raise(d, "btnOK_Click", Nothing, EventArgs.Empty)
+            End Sub)
+        Assert.Equal(id & ".png", Scalar("select catimg from lib_authcategory where cateid=:c", New SQLParam(":c", id)))
+        Dim url = Scalar("select download from lib_fileurl where groupname='Category'") & "/" & id & ".png"
+        Session.WaitFor(Function()
+                            Try
+                                Return New Net.WebClient().DownloadData(url).SequenceEqual(IO.File.ReadAllBytes(picture))
+                            Catch ex As Net.WebException
+                                Return False
+                            End Try
+                        End Function)
+        tree.Close()
+    End Sub
+
+    <Fact>
     Public Sub U05_TagPolicyAddsATagOnceOnly()
         Dim policy = Session.OpenFromMenu(menu, "mnuTag")
         Dim tag = "9" & New Random().Next(10, 99).ToString
