@@ -78,11 +78,11 @@ Public Class FrmPTSearch
     Public Overrides Sub Refresh()
         Select Case searchtype
             Case PTSearch.MEMBER
-                dgvSearchResult.Columns("ubarcode").Visible = False
+                dgvSearchResult.Columns("uBarcode").Visible = False
                 dgvSearchResult.Columns("Colpttype").Visible = False
             Case PTSearch.OFFICER
                 getForm.Text = getMessage("สืบค้นเจ้าหน้าที่ห้องสมุด")
-                dgvSearchResult.Columns("ubarcode").HeaderText = getMessage("ชื่อผู้ใช้")
+                dgvSearchResult.Columns("uBarcode").HeaderText = getMessage("ชื่อผู้ใช้")
         End Select
         ' Settings are saved with Boolean.ToString as "True" or "False", which CBool reads back.
         ' The defaults apply when nothing has been saved.
@@ -206,7 +206,7 @@ Public Class FrmPTSearch
 
                         dt = PTMember.SearchMember(cmbCondition.SelectedIndex + 1, Trim(txtKeyword.Text), "")
                         dt.Columns.Add("ucode", GetType(System.String))
-                        Me.dgvSearchResult.Columns("ubarcode").Visible = False
+                        Me.dgvSearchResult.Columns("uBarcode").Visible = False
                     Else
                         dt = pt.SearchOfficer(cmbCondition.SelectedIndex + 1, Trim(txtKeyword.Text), "")
                     End If
@@ -561,13 +561,13 @@ Public Class FrmPTSearch
         Select Case searchtype
             Case PTSearch.MEMBER
                 Me.cmbCondition.Items.RemoveAt(2)
-                dgvSearchResult.Columns("ubarcode").Visible = True
-                dgvSearchResult.Columns("ubarcode").HeaderText = getMessage("เลขที่สมาชิก")
+                dgvSearchResult.Columns("uBarcode").Visible = True
+                dgvSearchResult.Columns("uBarcode").HeaderText = getMessage("เลขที่สมาชิก")
                 dgvSearchResult.Columns("Colpttype").Visible = False
                 dgvSearchResult.Columns("ColAgency").Visible = False
                 ChkActiveUser.Visible = False
             Case PTSearch.OFFICER
-                dgvSearchResult.Columns("uofficerid").Visible = False
+                dgvSearchResult.Columns("uOfficerid").Visible = False
                 dgvSearchResult.Columns("Colpttype").Visible = False
                 dgvSearchResult.Columns("ColAgency").Visible = False
                 ChkActiveUser.Visible = False

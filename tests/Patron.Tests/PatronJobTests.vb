@@ -68,7 +68,9 @@ Public Class PatronJobTests
         Dim search = CType(Activator.CreateInstance(GetType(Patron.FrmPTSearch)), BelsaVik.ItfPatronSearch)
         search.sSearchType = 1
         Dim dialog As Form = search.getForm
+        Session.Errors.Clear()
         dialog.Show()
+        Assert.Empty(Session.Errors)
         Session.Find(Of TextBox)(dialog, "txtSearchFname").Text = "ผู้ดูแล"
         Session.Raise(dialog, "txtSearch_KeyDown", Nothing, New KeyEventArgs(Keys.Enter))
         Dim officers = Session.Find(Of DataGridView)(dialog, "dgvSearchResult")
@@ -77,6 +79,15 @@ Public Class PatronJobTests
         Assert.Equal("1", search.sOfficerID)
         Assert.Equal("1", search.sMemberID)
         dialog.Close()
+
+        ' The acquisition and policy screens pick a person (type 2): the code column is his member number.
+        Dim members = CType(Activator.CreateInstance(GetType(Patron.FrmPTSearch)), BelsaVik.ItfPatronSearch)
+        members.sSearchType = 2
+        Dim memberDialog As Form = members.getForm
+        memberDialog.Show()
+        Assert.Empty(Session.Errors)
+        Assert.Equal("เลขที่สมาชิก", Session.Find(Of DataGridView)(memberDialog, "dgvSearchResult").Columns("uBarcode").HeaderText)
+        memberDialog.Close()
     End Sub
 
     <Fact>
