@@ -23,16 +23,21 @@ Public Class ListJobTests
         Return bibs
     End Function
 
+    ''' <summary>Clicks a cell of the statement grid and chooses item text (its Tag tag) from the menu it opens.</summary>
+    Private Shared Sub Choose(frm As Form, row As Integer, column As String, handler As String, text As String, Optional tag As Object = Nothing)
+        Dim grid = Session.Find(Of DataGridView)(frm, "dgvStatement")
+        grid.CurrentCell = grid.Rows(row).Cells(column)
+        Application.DoEvents()
+        Session.Raise(frm, handler, Nothing, New ToolStripItemClickedEventArgs(New ToolStripMenuItem(text) With {.Tag = tag}))
+    End Sub
+
     ''' <summary>A new bib list as the list screen's New button opens it: title contains word, showing the title.</summary>
     Private Function NewTitleList(word As String) As FrmCreateList
         Dim frm As New FrmCreateList(FrmCreateList.ListType.CreateList, CreateListType.Bibliographic, "", "")
         frm.Show()
-        Dim grid = Session.Find(Of DataGridView)(frm, "dgvStatement")
-        grid.CurrentCell = grid.Rows(0).Cells("ColField")
-        Session.Raise(frm, "cmsField_ItemClicked", Nothing, New ToolStripItemClickedEventArgs(New ToolStripMenuItem("Title") With {.Tag = 1D}))
-        grid.CurrentCell = grid.Rows(0).Cells("ColCond")
-        Session.Raise(frm, "cmsCond_ItemClicked", Nothing, New ToolStripItemClickedEventArgs(New ToolStripMenuItem("contains") With {.Tag = 11S}))
-        grid.Rows(0).Cells("ColValue1").Value = word
+        Choose(frm, 0, "ColField", "cmsField_ItemClicked", "Title", 1D)
+        Choose(frm, 0, "ColCond", "cmsCond_ItemClicked", "contains", 11S)
+        Session.Find(Of DataGridView)(frm, "dgvStatement").Rows(0).Cells("ColValue1").Value = word
         Session.Find(Of ListView)(frm, "lsvGen").Items.Cast(Of ListViewItem).First(Function(i) i.Text = "Title").Checked = True
         Return frm
     End Function
@@ -170,6 +175,78 @@ Public Class ListJobTests
         Dim row = lists.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColCrlName").Value) = word)
         lists.CurrentCell = row.Cells("ColCrlName")
         Assert.Equal(word & " file", CStr(Session.Find(Of DataGridView)(list, "dgvRvf").Rows(0).Cells("ColRvfName").Value))
+        list.Close()
+    End Sub
+    ''' <summary>Runs action, filling in with fill the dialog of type T that it opens.</summary>
+    Private Shared Sub Filling(Of T As Form)(fill As Action(Of T), action As Action)
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   Dim dialog = Application.OpenForms.OfType(Of T).FirstOrDefault
+                                   If dialog Is Nothing OrElse Not dialog.Visible Then Return
+                                   timer.Stop()
+                                   fill(dialog)
+                               End Sub
+        timer.Start()
+        Try
+            action()
+        Finally
+            timer.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub T01_SubfieldConditionAndASecondGroupJoinedByAndNarrowTheList()
+        Dim word As String = "Sf" & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim bibs = TitledBibs(word)
+        Dim frm As New FrmCreateList(FrmCreateList.ListType.CreateList, CreateListType.Bibliographic, "", "")
+        frm.Show()
+        Dim grid = Session.Find(Of DataGridView)(frm, "dgvStatement")
+        grid.CurrentCell = grid.Rows(0).Cells("ColField")
+        Application.DoEvents()
+        ' 245 $a begins with the word: the subfield dialog, searched through V_BIBSUBFIELD.
+        Filling(Of FrmListSubfield)(Sub(d)
+                                        Session.Find(Of TextBox)(d, "txtTagID").Text = "245"
+                                        Dim subfields = Session.Find(Of ComboBox)(d, "cmbSubfield")
+                                        subfields.SelectedIndex = subfields.Items.Cast(Of DataRowView).ToList.FindIndex(Function(r) CStr(r("description")).StartsWith("a "))
+                                        Session.Find(Of ComboBox)(d, "cmbCondition").SelectedItem = "begins with"
+                                        Session.Find(Of TextBox)(d, "txtValue1").Text = word
+                                        Session.Raise(d, "btnOK_Click", Nothing, EventArgs.Empty)
+                                    End Sub,
+                                    Sub() Session.Raise(frm, "cmsField_ItemClicked", Nothing, New ToolStripItemClickedEventArgs(New ToolStripMenuItem("เขตข้อมูลย่อย") With {.Tag = "#Sub"})))
+        ' A second group, joined by "and": the title contains "two".
+        Session.Raise(frm, "tsbStatement_Click", Nothing, EventArgs.Empty)
+        Choose(frm, 1, "ColBoolean", "cmsBool_ItemClicked", "and")
+        Choose(frm, 1, "ColField", "cmsField_ItemClicked", "Title", 1D)
+        Choose(frm, 1, "ColCond", "cmsCond_ItemClicked", "contains", 11S)
+        grid.Rows(1).Cells("ColValue1").Value = "two"
+        Choose(frm, 1, "ColGroup", "cmsGroup_ItemClicked", "2")
+        Session.Find(Of ListView)(frm, "lsvGen").Items.Cast(Of ListViewItem).First(Function(i) i.Text = "Title").Checked = True
+        Session.Raise(frm, "tsbStmView_Click", Nothing, EventArgs.Empty)
+        Dim found = Session.Find(Of DataGridView)(frm, "dgvRecord").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(CType(r.DataBoundItem, DataRowView)(0)))
+        Assert.Equal({bibs(1)}, found)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub T01_AListIsNotSavedTwiceUnderOneNameNorDeletedWhileItHasAReviewFile()
+        Dim word As String = "Dup" & Guid.NewGuid.ToString("N").Substring(0, 6)
+        TitledBibs(word)
+        Dim crlid = SavedReviewFile(word)(0)
+        Dim again = NewTitleList(word)
+        Session.Find(Of TextBox)(again, "txtCrlName").Text = word.ToUpper
+        Dim said = Session.Answering("OK", Sub() Session.Raise(again, "tsbStmSaveAs_Click", Nothing, EventArgs.Empty))
+        Assert.Contains("ชื่อ Create list ไม่สามารถซ้ำได้", said.Single)
+        Assert.Equal("1", Scalar("select count(*) from lib_crl where lower(crlname)=lower(:n)", New SQLParam(":n", word)))
+        again.Close()
+
+        Dim list = Session.OpenFromMenu(New FrmMenu(True), "mnuCreateList")
+        Dim types = Session.Find(Of ToolStrip)(list, "ToolStrip1").Items.OfType(Of ToolStripComboBox).First
+        types.ComboBox.SelectedValue = types.ComboBox.Items.Cast(Of DataRowView).First(Function(r) CInt(r("typeid")) = 1)("typeid")
+        Dim lists = Session.Find(Of DataGridView)(list, "dgvCrl")
+        Dim row = lists.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColCrlID").Value) = crlid)
+        said = Session.Answering("Yes", Sub() Session.Raise(list, "dgvCrl_CellClick", lists, New DataGridViewCellEventArgs(lists.Columns("ColCrlDel").Index, row.Index)))
+        Assert.Equal({"ไม่สามารถลบได้ เนื่องจากมี Review file ที่เชื่อมโยงกัน"}, said)
+        Assert.Equal("1", Scalar("select crlstatus from lib_crl where crlid=:c", New SQLParam(":c", crlid)))
         list.Close()
     End Sub
 End Class
