@@ -316,15 +316,11 @@ Public Class FrmBudgetTransferDialog
                     strSQL = "update lib_acqunitpolicy set "
                     strSQL += " userid=:userid"
                     strSQL += ",rectransfmoney=:rectransfmoney"
-                    strSQL += ",balance=:balance"
-                    strSQL += ",balancetemp=:balancetemp"
                     strSQL += " where upid=:upid"
 
                     cmd.CommandText = strSQL
                     cmd.Parameters.Add(New OracleParameter("userid", adddate))
                     cmd.Parameters.Add(New OracleParameter("rectransfmoney", CDbl(TNFAMOUNT) + CDbl(recTransfermoney)))
-                    cmd.Parameters.Add(New OracleParameter("balance", to_balance))
-                    cmd.Parameters.Add(New OracleParameter("balancetemp", to_balancetemp))
                     cmd.Parameters.Add(New OracleParameter("upid", _ToUPID))
                     cmd.ExecuteNonQuery()
                     cmd.Parameters.Clear()
@@ -332,14 +328,10 @@ Public Class FrmBudgetTransferDialog
                     strSQL = "update lib_acqunitpolicy set "
                     strSQL += " userid=:userid"
                     strSQL += ",transfermoney=:transfermoney"
-                    strSQL += ",balance=:balance"
-                    strSQL += ",balancetemp=:balancetemp"
                     strSQL += " where upid=:upid"
                     cmd.CommandText = strSQL
                     cmd.Parameters.Add(New OracleParameter("userid", adddate))
                     cmd.Parameters.Add(New OracleParameter("transfermoney", CDbl(TNFAMOUNT) + CDbl(transfermoney)))
-                    cmd.Parameters.Add(New OracleParameter("balance", from_balance))
-                    cmd.Parameters.Add(New OracleParameter("balancetemp", from_balancetemp))
                     cmd.Parameters.Add(New OracleParameter("upid", _FromUPID))
                     cmd.ExecuteNonQuery()
                     cmd.Parameters.Clear()

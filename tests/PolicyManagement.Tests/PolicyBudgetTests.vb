@@ -14,7 +14,7 @@ Partial Public Class PolicyJobTests
     <Fact>
     Public Sub M19_ABudgetIsTransferredOnceTransferIsAllowedAndAFileAttached()
         db.Execute("update lib_acqunitpolicy set transferflag=1 where upid=2")
-        Dim before = Val(Scalar("select balance from lib_acqunitpolicy where upid=2"))
+        Dim before = Val(Scalar("select balance from lib_acqunitpolicy where upid=2")) - Val(Scalar("select balancetemp from lib_acqunitpolicy where upid=1"))
         Dim transfers = Val(Scalar("select count(*) from lib_acqtransfer where tnfamount=1000"))
         Dim form = Open("mnuTransaction")
         Dim tree = Session.Find(Of TreeView)(form, "trvBudget")
@@ -66,7 +66,8 @@ Partial Public Class PolicyJobTests
             answers.Stop()
         End Try
         Assert.Equal(transfers + 1, Val(Scalar("select count(*) from lib_acqtransfer where tnfamount=1000")))
-        Assert.True(Val(Scalar("select balance from lib_acqunitpolicy where upid=2")) >= before + 1000)
+        ' The receiving unit gains the amount and the giving unit's reserve loses it, once.
+        Assert.Equal(before + 2000, Val(Scalar("select balance from lib_acqunitpolicy where upid=2")) - Val(Scalar("select balancetemp from lib_acqunitpolicy where upid=1")))
         Dim document = Scalar("select max(tnfid) from lib_acqtransfer") & ".docx"
         Assert.Equal("2", Scalar("select count(*) from lib_acqtransaction where acqtstdocno=:d", New SQLParam(":d", document)))
         Assert.Equal("approved", New Net.WebClient().DownloadString("http://127.0.0.1/acquisition/approve/transfer/" & document))
