@@ -249,4 +249,57 @@ Public Class ListJobTests
         Assert.Equal("1", Scalar("select crlstatus from lib_crl where crlid=:c", New SQLParam(":c", crlid)))
         list.Close()
     End Sub
+
+    <Fact>
+    Public Sub T01_TheFoundRecordsAreExportedToExcelWithTheChosenColumns()
+        Dim word As String = "Xl" & Guid.NewGuid.ToString("N").Substring(0, 6)
+        TitledBibs(word)
+        Dim frm = NewTitleList(word)
+        Session.Raise(frm, "tsbStmView_Click", Nothing, EventArgs.Empty)
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), word & ".xlsx")
+        Dim said As List(Of String) = Nothing
+        Filling(Of FrmRvfExportCol)(Sub(d) Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty),
+                                    Sub() said = Session.Answering("OK", Sub() Session.Raise(frm, "tsbRvfExport_Click", Nothing, EventArgs.Empty), file))
+        Assert.Equal({"ส่งออกไฟล์ Excel เสร็จสมบูรณ์"}, said)
+        Using book As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(file))
+            Dim sheet = book.Workbook.Worksheets("Export")
+            Assert.Equal({"bibid", "Title"}, {sheet.Cells(5, 1).Text, sheet.Cells(5, 2).Text})
+            Assert.Equal({word & " one", word & " two"}, {sheet.Cells(6, 2).Text, sheet.Cells(7, 2).Text})
+        End Using
+        IO.File.Delete(file)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub T04_RollbackLeavesARecordChangedSinceTheUpdateAsItIs()
+        Dim word As String = "Ri" & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim bibs = TitledBibs(word)
+        Dim update = Session.OpenFromMenu(New FrmMenu(False), "mnuGlobalUpdate")
+        Dim command = SentToCommands(update, SavedReviewFile(word)(1))
+        ' The second indicator of 245 becomes 4.
+        Session.Find(Of ComboBox)(command, "cmbScope").SelectedIndex = 2
+        Dim tag = Session.Find(Of ucCommandTag)(command, "ucCommandTag")
+        Dim commands = Session.Find(Of ComboBox)(tag, "cmbCommand")
+        commands.SelectedItem = commands.Items.Cast(Of DataRowView).First(Function(r) CStr(r("cmdname")) = "Change indicator 2")
+        Session.Find(Of TextBox)(tag, "txtTag1").Text = "245"
+        Session.Raise(tag, "txtTag1_KeyUp", Nothing, Nothing)
+        Session.Find(Of ComboBox)(tag, "cmbIndicator2").SelectedValue = "4"
+        Session.Raise(tag, "btnPreview_Click", Nothing, EventArgs.Empty)
+        Session.Answering("OK", Sub() Session.Raise(command, "btnUpdate_Click", Nothing, EventArgs.Empty))
+        update.Close()
+        Dim indicator2 = Function(b As String) Scalar("select indicator2 from lib_bibdirdf where bibid=:b and tagid='245'", New SQLParam(":b", b))
+        Assert.Equal({"4", "4"}, {indicator2(bibs(0)), indicator2(bibs(1))})
+        ' The second record is edited again before the rollback.
+        db.Execute("update lib_bibdirdf set indicator2='7' where bibid=:b and tagid='245'", New SQLParam(":b", bibs(1)))
+
+        Dim form = Session.OpenFromMenu(New FrmMenu(False), "mnuRollback")
+        Dim types = Session.Find(Of ToolStrip)(form, "tscRvf").Items.OfType(Of ToolStripComboBox).First
+        types.ComboBox.SelectedValue = types.ComboBox.Items.Cast(Of DataRowView).First(Function(r) CInt(r("typeid")) = 1)("typeid")
+        Dim batches = Session.Find(Of DataGridView)(form, "dgvGBTransac")
+        Dim row = batches.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("colgbid").Value) = Scalar("select max(gbid) from lib_gb"))
+        Session.Raise(form, "dgvGBTransac_CellClick", batches, New DataGridViewCellEventArgs(batches.Columns("colgbview").Index, row.Index))
+        Session.Answering("OK", Sub() Session.Raise(form, "btnUpdate_Click", Nothing, EventArgs.Empty))
+        Assert.Equal({"0", "7"}, {indicator2(bibs(0)), indicator2(bibs(1))})
+        form.Close()
+    End Sub
 End Class
