@@ -406,12 +406,13 @@ Public Class AcqPolicy
         Return Rows(strSQL, params.ToArray)
     End Function
 
+    ''' <summary>The next transfer number, six digits: the budget screens list a document by its first six characters.</summary>
     Public Function GenTransferID() As String
-        Return (CLng(Val(Result("select nvl(max(tnfid), 0) from lib_acqtransfer"))) + 1).ToString
+        Return (CLng(Val(Result("select nvl(max(tnfid), 0) from lib_acqtransfer"))) + 1).ToString("000000")
     End Function
 
     Public Function GenBorrowingID() As String
-        Return (CLng(Val(Result("select nvl(max(borid), 0) from lib_acqborrowing"))) + 1).ToString
+        Return (CLng(Val(Result("select nvl(max(borid), 0) from lib_acqborrowing"))) + 1).ToString("000000")
     End Function
 
     ''' <summary>SQL reading one parameter's value (lib_parameter.key, any case).</summary>

@@ -68,7 +68,7 @@ Partial Public Class PolicyJobTests
         Assert.Equal(transfers + 1, Val(Scalar("select count(*) from lib_acqtransfer where tnfamount=1000")))
         ' The receiving unit gains the amount and the giving unit's reserve loses it, once.
         Assert.Equal(before + 2000, Val(Scalar("select balance from lib_acqunitpolicy where upid=2")) - Val(Scalar("select balancetemp from lib_acqunitpolicy where upid=1")))
-        Dim document = Scalar("select max(tnfid) from lib_acqtransfer") & ".docx"
+        Dim document = CLng(Scalar("select max(tnfid) from lib_acqtransfer")).ToString("000000") & ".docx"
         Assert.Equal("2", Scalar("select count(*) from lib_acqtransaction where acqtstdocno=:d", New SQLParam(":d", document)))
         Assert.Equal("approved", New Net.WebClient().DownloadString("http://127.0.0.1/acquisition/approve/transfer/" & document))
         Assert.Contains(Session.Find(Of DataGridView)(form, "dgvBudget").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ColDOC").Value) = document.Substring(0, 6))
