@@ -236,7 +236,7 @@ Partial Class AuthFrmGBProcess
         '
         'AuthFrmGBProcess
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(11.0!, 24.0!)
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(606, 360)
         Me.Name = "AuthFrmGBProcess"

@@ -442,7 +442,7 @@ Partial Class AuthFrmManage4xx2
         '
         'AuthFrmManage4xx2
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(11.0!, 24.0!)
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(684, 395)
         Me.Name = "AuthFrmManage4xx2"

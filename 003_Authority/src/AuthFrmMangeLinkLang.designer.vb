@@ -374,7 +374,7 @@ Partial Class AuthFrmMangeLinkLang
         '
         'AuthFrmMangeLinkLang
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(11.0!, 24.0!)
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(623, 481)
         Me.Name = "AuthFrmMangeLinkLang"

@@ -156,6 +156,31 @@ Public Class AuthorityJobTests
     End Sub
 
     <Fact>
+    Public Sub U02_ALanguageLinkIsSavedAsA915AndMarksTheLinkedRecord()
+        Dim heading = Unique("Moose")
+        Dim id = NewSubject("$a" & heading)
+        Dim other = NewSubject("$a" & heading & "Elk")
+        Dim worksheet = OpenRecord(id)
+        Dialogs.WithDialog(Of Authority.AuthFrmMangeLinkLang)(Sub() Session.Raise(worksheet, "btnLinkLang_Click", Nothing, EventArgs.Empty),
+            Sub(d)
+                Dialogs.WithDialog(Of Authority.AuthFrmSearchSubject)(Sub() Session.Raise(d, "btnAddSubject_Click", Nothing, EventArgs.Empty),
+                    Sub(pick)
+                        Session.Find(Of TextBox)(pick, "txtSearchSubject").Text = heading & "Elk"
+                        Session.Raise(pick, "btnSearch_Click", Nothing, EventArgs.Empty)
+                        Grid(pick, "dgvListSubject").Rows(0).Cells(0).Value = True
+                        Session.Raise(pick, "btnOK_Click", Nothing, EventArgs.Empty)
+                    End Sub)
+                Session.Raise(d, "btnOK_Click", Nothing, EventArgs.Empty)
+            End Sub)
+        Assert.Contains(Grid(worksheet, "dgvWorkSheet").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("TagID").Value) = "915")
+        Session.Answering("OK", Sub() Session.Raise(worksheet, "btnSaveRecord_Click", Nothing, EventArgs.Empty))
+        Assert.Equal(ChrW(31) & "0" & other & ChrW(31) & "1eng" & ChrW(31) & "2English" & ChrW(31) & "a" & heading & "Elk",
+                     Scalar("select acccontent from lib_authaccessory where authid=:a and acctag='915'", New SQLParam(":a", id)))
+        Assert.Equal("1", Scalar("select linklangstatus from lib_authmain where authid=:a", New SQLParam(":a", other)))
+        worksheet.Close()
+    End Sub
+
+    <Fact>
     Public Sub U03_SearchFindsHeadingsByWordsAndAsksForAKeyword()
         Dim heading = Unique("Hedgehogs")
         Dim id = NewSubject("$a" & heading & "$xFood")
