@@ -169,18 +169,18 @@ insert into lib_crlfield (fieldid, tableid, listfieldname, tablefieldname, field
 insert into lib_crlfield (fieldid, tableid, listfieldname, tablefieldname, fieldtype, fieldsql, gbflag) values (152, 14, 'Copy', 'COPY', 0, null, 0);
 insert into lib_crlfield (fieldid, tableid, listfieldname, tablefieldname, fieldtype, fieldsql, gbflag) values (153, 14, 'Price', 'PRICE', 0, null, 1);
 insert into lib_crlfield (fieldid, tableid, listfieldname, tablefieldname, fieldtype, fieldsql, gbflag) values (154, 14, 'Item status code', 'ITEMSTATUSID', 2, 'select itemstatusname name, to_char(itemstatusid) id from lib_itemstatus order by itemstatusid', 1);
-insert into lib_crlfield (fieldid, tableid, listfieldname, tablefieldname, fieldtype, fieldsql, gbflag) values (155, 14, 'Location code', 'LOCATIONID', 2, 'select locationname name, to_char(locationid) id from lib_location order by locationid', 1);
+insert into lib_crlfield (fieldid, tableid, listfieldname, tablefieldname, fieldtype, fieldsql, gbflag) values (155, 14, 'Location code', 'LOCATIONID', 2, 'select locationnamethai name, to_char(locationid) id from lib_location order by locationid', 1);
 insert into lib_crlfield (fieldid, tableid, listfieldname, tablefieldname, fieldtype, fieldsql, gbflag) values (156, 15, 'Item status', 'ITEMSTATUSNAME', 1, null, 0);
-insert into lib_crlfield (fieldid, tableid, listfieldname, tablefieldname, fieldtype, fieldsql, gbflag) values (157, 16, 'Location', 'LOCATIONNAME', 1, null, 0);
+insert into lib_crlfield (fieldid, tableid, listfieldname, tablefieldname, fieldtype, fieldsql, gbflag) values (157, 16, 'Location', 'LOCATIONNAMETHAI', 1, null, 0);
 insert into lib_crlfield (fieldid, tableid, listfieldname, tablefieldname, fieldtype, fieldsql, gbflag) values (158, 17, 'Title of item', 'TITLE', 1, null, 0);
 insert into lib_crlfield (fieldid, tableid, listfieldname, tablefieldname, fieldtype, fieldsql, gbflag) values (160, 18, 'User code', 'USERCODE', 0, null, 0);
 insert into lib_crlfield (fieldid, tableid, listfieldname, tablefieldname, fieldtype, fieldsql, gbflag) values (161, 18, 'Patron barcode', 'BARCODE', 0, null, 0);
 insert into lib_crlfield (fieldid, tableid, listfieldname, tablefieldname, fieldtype, fieldsql, gbflag) values (162, 18, 'E-mail', 'EMAIL', 0, null, 1);
 insert into lib_crlfield (fieldid, tableid, listfieldname, tablefieldname, fieldtype, fieldsql, gbflag) values (163, 18, 'Expire date', 'EXPIREDATE', 0, null, 1);
-insert into lib_crlfield (fieldid, tableid, listfieldname, tablefieldname, fieldtype, fieldsql, gbflag) values (164, 18, 'Patron type code', 'PTTYPEID', 2, 'select pttypename name, to_char(pttypeid) id from lib_pttype order by pttypeid', 1);
+insert into lib_crlfield (fieldid, tableid, listfieldname, tablefieldname, fieldtype, fieldsql, gbflag) values (164, 18, 'Patron type code', 'PTTYPEID', 2, 'select pttypenamethai name, to_char(pttypeid) id from lib_pttype order by pttypeid', 1);
 insert into lib_crlfield (fieldid, tableid, listfieldname, tablefieldname, fieldtype, fieldsql, gbflag) values (165, 19, 'First name', 'FNAMETHAI', 0, null, 0);
 insert into lib_crlfield (fieldid, tableid, listfieldname, tablefieldname, fieldtype, fieldsql, gbflag) values (166, 19, 'Last name', 'LNAMETHAI', 0, null, 0);
-insert into lib_crlfield (fieldid, tableid, listfieldname, tablefieldname, fieldtype, fieldsql, gbflag) values (167, 20, 'Patron type', 'PTTYPENAME', 1, null, 0);
+insert into lib_crlfield (fieldid, tableid, listfieldname, tablefieldname, fieldtype, fieldsql, gbflag) values (167, 20, 'Patron type', 'PTTYPENAMETHAI', 1, null, 0);
 insert into lib_crlfield (fieldid, tableid, listfieldname, tablefieldname, fieldtype, fieldsql, gbflag) values (170, 21, 'Item ID', 'ITEMID', 0, null, 0);
 insert into lib_crlfield (fieldid, tableid, listfieldname, tablefieldname, fieldtype, fieldsql, gbflag) values (171, 21, 'Checkout date', 'CHECKOUTDATE', 0, null, 0);
 insert into lib_crlfield (fieldid, tableid, listfieldname, tablefieldname, fieldtype, fieldsql, gbflag) values (172, 21, 'Due date', 'DUEDATE', 0, null, 0);
@@ -201,6 +201,12 @@ insert into lib_crlfield (fieldid, tableid, listfieldname, tablefieldname, field
 insert into lib_crlfield (fieldid, tableid, listfieldname, tablefieldname, fieldtype, fieldsql, gbflag) values (364, 25, 'Indicator 2', 'INDICATOR2', 2, null, 0);
 insert into lib_crlfield (fieldid, tableid, listfieldname, tablefieldname, fieldtype, fieldsql, gbflag) values (200, 26, 'Transaction date', 'TRANSACDATE', 0, null, 0);
 insert into lib_crlfield (fieldid, tableid, listfieldname, tablefieldname, fieldtype, fieldsql, gbflag) values (201, 26, 'Actual cost', 'ACTUALCOST', 0, null, 0);
+-- The record statuses the code sets (0 deleted or merged, 1 active, 2 under revision when every item is
+-- suppressed, 3 preliminary), which the record-status field of a list offers.
+insert into lib_bibstatus (bibstatusid, bibstatusname) select 0, 'Deleted' from dual where not exists (select 1 from lib_bibstatus where bibstatusid = 0);
+insert into lib_bibstatus (bibstatusid, bibstatusname) select 1, 'Active' from dual where not exists (select 1 from lib_bibstatus where bibstatusid = 1);
+insert into lib_bibstatus (bibstatusid, bibstatusname) select 2, 'Under revision' from dual where not exists (select 1 from lib_bibstatus where bibstatusid = 2);
+insert into lib_bibstatus (bibstatusid, bibstatusname) select 3, 'Preliminary' from dual where not exists (select 1 from lib_bibstatus where bibstatusid = 3);
 -- Conditions: 1-6 are SQL operators, 7-12 are built by CrlFunction; condtvalue2 1: takes a second value.
 insert into lib_crlcondition (condtid, condtsymbol, condtname, condtdesc, condtvalue2) values (1, '=', 'equal', 'equal', 0);
 insert into lib_crlcondition (condtid, condtsymbol, condtname, condtdesc, condtvalue2) values (2, '<>', 'not equal', 'not equal', 0);
