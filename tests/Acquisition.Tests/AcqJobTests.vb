@@ -124,9 +124,9 @@ Public Class AcqJobTests
         Dim form = Open("waitorder")
         ' The vendor the title is ordered from (a quotation's chosen vendor in the program).
         db.Execute("update lib_acqitem set vdid = 1 where acqbibid = :b", New SQLParam(":b", acqbibid))
-        ' Approval document for the budget unit.
+        ' Approval document for the title's budget unit.
         Dim apv = Field(Of UserControl)(form, "ucAPVResource")
-        Choose(Field(Of DataGridView)(apv, "dgvList"), "upid", "1")
+        Choose(Field(Of DataGridView)(apv, "dgvList"), "upid", Scalar("select max(upid) from lib_acqitem where acqbibid = :b", New SQLParam(":b", acqbibid)))
         Dim asked = Run("Yes", Sub() Session.Raise(apv, "CreateDocument", Nothing, EventArgs.Empty))
         Assert.True(Scalar("select count(*) from lib_acqitem where acqbibid = :b and processid = 302 and vdid = 1", New SQLParam(":b", acqbibid)) <> "0", String.Join(" | ", asked))
         Assert.Contains("FrmShowDocument", asked)
@@ -181,6 +181,40 @@ Public Class AcqJobTests
         Session.Answering("OK", Sub() dash.CallForm(4))
         Assert.Equal("FrmQuotation", BelsaVik.PublicVar.MainForm.ActiveMdiChild.GetType.Name)
         BelsaVik.PublicVar.MainForm.ActiveMdiChild.Close()
+    End Sub
+
+    <Fact>
+    Public Sub A02_OfficerGrantedEveryBudgetUnit()
+        Dim form = Open("SetUnitRole")
+        Assert.Equal("1", CStr(Field(Of DataGridView)(form, "dgvParthon").CurrentRow.Cells("ColParID").Value))
+        Field(Of CheckBox)(form, "cbAll").Checked = True
+        Dim asked = Run("Yes", Sub() Session.Raise(form, "btSave_Click", Nothing, EventArgs.Empty))
+        Assert.True(Scalar("select count(*) from lib_acqrecunitrole where officerid = 1") = "2", String.Join(" | ", asked))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub A23_VendorStatisticsCountTheReceivedCopies()
+        ReceiveTitle(OrderTitle("6"), "RC003")
+        Dim form = Open("vendorreport")
+        Dim asked = Run("OK", Sub() Session.Raise(form, "btnSearch_Click", Nothing, EventArgs.Empty))
+        Dim grid = Field(Of DataGridView)(form, "dgvSuggestion")
+        Assert.True(grid.Rows.Cast(Of DataGridViewRow).Any(Function(r) r.Cells.Cast(Of DataGridViewCell).Any(Function(c) CStr(c.FormattedValue) = "บริษัท ศูนย์หนังสือ จำกัด")), String.Join(" | ", asked) & grid.Rows.Count)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub A24_SuggestionHistoryShowsEachSuggestionsStep()
+        SendSuggestion("3")
+        Dim form As Form = Nothing
+        Session.Answering("OK", Sub()
+                                    menu.CallShortcut("Acquisition.FrmSuggestionHistory", New String() {})
+                                    form = BelsaVik.PublicVar.MainForm.ActiveMdiChild
+                                End Sub)
+        Dim history = Field(Of DataGridView)(Field(Of TabControl)(form, "tabs").TabPages(0).Controls(0), "dgvList")
+        Dim row = history.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("sgtitle").Value) = "ประวัติศาสตร์การพิมพ์ไทย")
+        Assert.Equal(Scalar("select nvl(pcsdetailthai, pcsdetaileng) from lib_acqprocessstatus where pcsid = 2"), CStr(row.Cells("pcsdetail").Value))
+        form.Close()
     End Sub
 
     <Fact>
