@@ -194,6 +194,27 @@ Public Class AcqJobTests
     End Sub
 
     <Fact>
+    Public Sub A21_OverdueOrderClaimedFromItsVendor()
+        Dim acqbibid = OrderTitle("9")
+        Dim orderid = Scalar("select max(o.orderid) from lib_acqorderitem o join lib_acqitem i on o.acqitemid = i.acqitemid where i.acqbibid = :b", New SQLParam(":b", acqbibid))
+        ' Two months on: the order is past the claim policy's 30 days.
+        db.Execute("update lib_acqorder set orderdate = '25690901' where orderid = :o", New SQLParam(":o", orderid))
+        Dim form = Open("claim")
+        Dim claims = Field(Of UserControl)(form, "ucResource")
+        Choose(Field(Of DataGridView)(claims, "dgvList"), "orderid", orderid)
+        Dim tickAll = New Dictionary(Of String, Action(Of Form)) From {{"FrmCreateClaimDoc", Sub(d)
+                                                                                               For Each r As DataGridViewRow In Field(Of DataGridView)(d, "dgvSuggestion").Rows
+                                                                                                   r.Cells(0).Value = True
+                                                                                               Next
+                                                                                               Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                                                                               If d.Visible Then d.Close()
+                                                                                           End Sub}}
+        Dim asked = Run("Yes", Sub() Session.Raise(claims, "CreateClaim", Nothing, EventArgs.Empty), tickAll)
+        Assert.True(Scalar("select count(*) from lib_acqclaimitem c join lib_acqitem i on c.acqitemid = i.acqitemid where i.acqbibid = :b", New SQLParam(":b", acqbibid)) = "2", String.Join(" | ", asked))
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub A23_VendorStatisticsCountTheReceivedCopies()
         ReceiveTitle(OrderTitle("6"), "RC003")
         Dim form = Open("vendorreport")
