@@ -205,6 +205,9 @@ Partial Public NotInheritable Class FrmCreateList
     Private Sub cmsValue_ItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles cmsValue.ItemClicked
         dgvStatement.CurrentCell.Value = e.ClickedItem.Text
         dgvStatement.CurrentCell.Tag = e.ClickedItem.Tag
+        ' Mono still raises CellClick after the menu opened on the mouse-down (.NET gives the mouse-up
+        ' to the menu), which made the cell editable again; a chosen code is read from the Tag.
+        dgvStatement.CurrentCell.ReadOnly = True
         dgvStatement_CellEndEdit(Nothing, Nothing)
     End Sub
 
