@@ -215,6 +215,18 @@ Public Class AcqJobTests
     End Sub
 
     <Fact>
+    Public Sub A22_BudgetSummaryTotalsTheUnitsAndPrints()
+        Dim form = Open("budgetreport")
+        Dim page = Field(Of UserControl)(form, "objUcBudget")
+        Dim grid = Field(Of DataGridView)(page, "dgvList")
+        Dim last = grid.Rows(grid.Rows.Count - 1)
+        Assert.Equal(CDec(Scalar("select sum(amount) from lib_acqunitpolicy")), CDec(DirectCast(last.DataBoundItem, DataRowView)("Colamount")))
+        Dim asked = Run("OK", Sub() Session.Raise(page, "PrintReport", Nothing, EventArgs.Empty))
+        Assert.Equal({"FrmBudgetDoc"}, asked)
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub A23_VendorStatisticsCountTheReceivedCopies()
         ReceiveTitle(OrderTitle("6"), "RC003")
         Dim form = Open("vendorreport")
@@ -298,6 +310,34 @@ Public Class AcqJobTests
         Dim acqbibid = OrderTitle("5")
         Assert.Equal(balance - 3 * 420D, CDec(Scalar("select balancetemp from lib_acqunitpolicy where upid = 1")))
         Assert.Equal("3", Scalar("select count(*) from lib_acqitem i join lib_acqorderitem o on i.acqitemid = o.acqitemid join lib_acqorder r on o.orderid = r.orderid where i.acqbibid = :b and i.processid = 601 and r.vdid = 1", New SQLParam(":b", acqbibid)))
+    End Sub
+
+    <Fact>
+    Public Sub A13_TitleForPriceAgreementSentToItsVendorsForQuotation()
+        Dim acqbibid = SendSuggestion("10")
+        Dim selection = Open("selectacq")
+        Tick(Field(Of DataGridView)(selection, "dgvSuggestion"), "ColACQBIBID", acqbibid)
+        Session.Answering("Yes", Sub() Session.Raise(selection, "btnQuotation_Click", Nothing, EventArgs.Empty))
+        selection.Close()
+        Assert.Equal("1", Scalar("select count(*) from lib_acqitem where acqbibid = :b and processid = 4", New SQLParam(":b", acqbibid)))
+        Dim form As Form = Nothing
+        Session.Answering("OK", Sub()
+                                    menu.CallShortcut("Acquisition.FrmQuotation", New String() {})
+                                    form = BelsaVik.PublicVar.MainForm.ActiveMdiChild
+                                End Sub)
+        Dim page = Field(Of UserControl)(form, "objQuotation1")
+        Tick(Field(Of DataGridView)(page, "dgvSuggestion"), "ColACQBIBID", acqbibid)
+        Dim request = New Dictionary(Of String, Action(Of Form)) From {{"FrmContactVendor", Sub(d)
+                                                                                             Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                                                                             Tick(Field(Of DataGridView)(d, "dgvVendor"), "ColVDID", "1")
+                                                                                             Field(Of DateTimePicker)(d, "dtpEnd").Value = Date.Today.AddDays(7)
+                                                                                             Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                                                                             If d.Visible Then d.Close()
+                                                                                         End Sub}}
+        Dim asked = Run("Yes", Sub() Session.Raise(page, "btnCreateQuoDoc_Click", Nothing, EventArgs.Empty), request)
+        Assert.Contains("โปรดเลือกตัวแทนจำหน่ายที่ต้องการส่งใบเสนอราคา", asked)
+        Assert.True(Scalar("select count(*) from lib_acqsendquo s join lib_acqquotationlist l on s.qtid = l.qtid join lib_acqitem i on l.acqitemid = i.acqitemid where i.acqbibid = :b and s.vdid = 1 and i.processid = 401", New SQLParam(":b", acqbibid)) = "1", String.Join(" | ", asked))
+        form.Close()
     End Sub
 
     <Fact>
