@@ -302,4 +302,21 @@ Public Class ListJobTests
         Assert.Equal({"0", "7"}, {indicator2(bibs(0)), indicator2(bibs(1))})
         form.Close()
     End Sub
+
+    <Fact>
+    Public Sub T01_ACodeChosenFromItsValueMenuIsSearchedByTheCode()
+        Dim frm As New FrmCreateList(FrmCreateList.ListType.CreateList, CreateListType.Patron, "", "")
+        frm.Show()
+        Choose(frm, 0, "ColField", "cmsField_ItemClicked", "Patron type code", 164D)
+        ' The click that opens the value menu still reaches the grid; the menu shows the type's name and keeps its code.
+        Dim grid = Session.Find(Of DataGridView)(frm, "dgvStatement")
+        grid.CurrentCell = grid.Rows(0).Cells("ColValue1")
+        Application.DoEvents()
+        Session.Raise(frm, "dgvStatement_CellClick", grid, New DataGridViewCellEventArgs(grid.Columns("ColValue1").Index, 0))
+        Session.Raise(frm, "cmsValue_ItemClicked", Nothing, New ToolStripItemClickedEventArgs(New ToolStripMenuItem("นักศึกษา") With {.Tag = "1"}))
+        Session.Find(Of ListView)(frm, "lsvGen").Items.Cast(Of ListViewItem).First(Function(i) i.Text = "User code").Checked = True
+        Session.Raise(frm, "tsbStmView_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(CInt(Scalar("select count(*) from lib_ptuser where pttypeid=1")), Session.Find(Of DataGridView)(frm, "dgvRecord").Rows.Count)
+        frm.Close()
+    End Sub
 End Class
