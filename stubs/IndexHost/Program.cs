@@ -108,9 +108,6 @@ static class Program
     {
         var data = Encoding.UTF8.GetBytes(text);
         ctx.Response.StatusCode = code;
-        // No keep-alive: the listener drops an idle connection after some seconds, and a client
-        // that sends its next call on it waits until its time-out.
-        ctx.Response.KeepAlive = false;
         ctx.Response.ContentType = type;
         ctx.Response.ContentLength64 = data.Length;
         ctx.Response.OutputStream.Write(data, 0, data.Length);
