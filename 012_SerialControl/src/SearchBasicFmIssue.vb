@@ -173,41 +173,41 @@ Public Class SearchBasicFmIssue
                     ' then cut to RowStart..RowStop. Numbering inside the sorted block would page
                     ' over unsorted rows.
                     strSearchSQL = String.Format("select indexid, phrasedisplay keyword, hit, hhit from(select phrasedisplay,  hit,it.indexid,rownum as numrow,hhit from(select indexid,  count(distinct bibid) as hit, count(distinct holdingid) as hhit from(select it.indexid, pt.bibid, holdingid from lib_i{0} it, lib_p{0} pt, lib_srlmarcholding h where it.indexid = pt.indexid and h.bibid = pt.bibid and substr(leader,6,1) <> 'd' and lower(phrasedisplay) like lower(:Keyword) {1}) group by indexid) indx, lib_i{0} it where indx.indexid=it.indexid order by lpad(it.numbersort, 10), it.phrasesort) where numrow<=:RowStop and numrow>=:RowStart ",
-                                searchType.ToString,
+                                FirstName(searchType),
                                 If(searchLocID = "0", "", "and h.locationid=:Location"))
                     strTotalSQL = String.Format("select count(distinct lib_p{0}.indexid) from lib_i{0}, lib_p{0}, lib_srlmarcholding where lib_i{0}.indexid = lib_p{0}.indexid and lib_p{0}.bibid = lib_srlmarcholding.bibid and substr(leader,6,1) <> 'd' and lower(phrasesort) like lower(:Keyword) {1}",
-                                searchType.ToString,
+                                FirstName(searchType),
                                 If(searchLocID = "0", "", "and lib_srlmarcholding.locationid=:Location")
                     )
-                    strFacetSQL = String.Format("select distinct pt.bibid from lib_i{0} it, lib_p{0} pt left join lib_srlmarcholding h on pt.bibid=h.bibid where it.indexid=pt.indexid and lower(it.keyword) like lower(:Keyword) {1}", searchType.ToString, If(searchLocID = "0", "", "and h.locationid=:Location"))
+                    strFacetSQL = String.Format("select distinct pt.bibid from lib_i{0} it, lib_p{0} pt left join lib_srlmarcholding h on pt.bibid=h.bibid where it.indexid=pt.indexid and lower(it.keyword) like lower(:Keyword) {1}", FirstName(searchType), If(searchLocID = "0", "", "and h.locationid=:Location"))
                 Else
                     strSearchSQL = String.Format("select indexid, phrasedisplay keyword, hit, hhit from (select phrasedisplay,  hit,indexid,rownum as numrow,hhit from (select phrasedisplay, hit,hhit, it.indexid from (select indexid, count(distinct bibid) as hit,count(distinct holdingid) as hhit from (select it.indexid, pt.bibid,holdingid from lib_i{0} it, lib_p{0} pt join ({2}) facet on pt.bibid=facet.bibid left join lib_srlmarcholding h on h.bibid = pt.bibid where it.indexid=pt.indexid and lower(phrasedisplay) like lower(:Keyword) {1})group by indexid) indx, lib_i{0} it where indx.indexid=it.indexid order by lpad(it.numbersort, 10), it.phrasesort)) where numrow<=:RowStop and numrow>=:RowStart ",
-                                searchType.ToString,
+                                FirstName(searchType),
                                 If(searchLocID = "0", "", "and h.locationid=:Location"),
                                 facetComma)
                     strTotalSQL = String.Format("select count(distinct it.indexid) from lib_i{0} it, lib_p{0} pt join ({2}) facet on pt.bibid=facet.bibid left join lib_srlmarcholding h on pt.bibid=h.bibid where it.indexid=pt.indexid and lower(it.keyword) like lower(:Keyword) {1}",
-                                searchType.ToString,
+                                FirstName(searchType),
                                 If(searchLocID = "0", "", "and h.locationid=:Location"),
                                 facetComma
                                 )
 
-                    strFacetSQL = String.Format("select distinct pt.bibid from lib_i{0} it, lib_p{0} pt join ({1}) facet on pt.bibid=facet.bibid left join lib_srlmarcholding h on pt.bibid=h.bibid where it.indexid=pt.indexid and lower(it.keyword) like lower(:Keyword) {2}", searchType.ToString, facetComma, If(searchLocID = "0", "", "and h.locationid=:Location"))
+                    strFacetSQL = String.Format("select distinct pt.bibid from lib_i{0} it, lib_p{0} pt join ({1}) facet on pt.bibid=facet.bibid left join lib_srlmarcholding h on pt.bibid=h.bibid where it.indexid=pt.indexid and lower(it.keyword) like lower(:Keyword) {2}", FirstName(searchType), facetComma, If(searchLocID = "0", "", "and h.locationid=:Location"))
                 End If
 
             Case SearchFrom.ill_keyword
                 If facetComma = "" Then
                     strSearchSQL = String.Format("select b.indexid, b.phrasedisplay keyword,rownum numrow,c.jmarcid as bibid from(select a.*,rownum numrow from(select ij.indexid,ij.phrasedisplay, ij.phrasesort from lib_i{0} ij, lib_p{0} pj where pj.jmarcid in(select lib_srljmarcindex.jmarcid from lib_srljmarcindex where checkinid is not null)and ij.indexid = pj.indexid and lower(phrasesort) like lower(:Keyword)order by lpad(ij.numbersort, 10))a) b , lib_p{0} c, lib_srljfilter d where numrow<=:RowStop and numrow>=:RowStart {1} and b.indexid = c.indexid and c.jmarcid = d.jmarcid order by numrow",
-                                searchType.ToString,
+                                FirstName(searchType),
                                 If(searchLocID = "0", "", " and d.locationid=:Location"))
                     strTotalSQL = String.Format("select count(distinct ij.indexid) from lib_i{0} ij, lib_p{0} pj, lib_srljmarcindex c, lib_srljfilter d where lower(ij.phrasesort) like lower(:Keyword) and ij.indexid = pj.indexid and pj.jmarcid = c.jmarcid and c.jmarcid = d.jmarcid {1} and c.checkinid Is Not null",
-                                searchType.ToString,
+                                FirstName(searchType),
                                 If(searchLocID = "0", "", " and d.locationid=:Location"))
-                    strFacetSQL = String.Format("select distinct pj.jmarcid from lib_i{0} ij, lib_p{0} pj left join lib_srljfilter j on pj.jmarcid=j.jmarcid where ij.indexid=pj.indexid and lower(ij.keyword) like lower(:Keyword) {1}", searchType.ToString, If(searchLocID = "0", "", "and j.locationid=:Location"))
+                    strFacetSQL = String.Format("select distinct pj.jmarcid from lib_i{0} ij, lib_p{0} pj left join lib_srljfilter j on pj.jmarcid=j.jmarcid where ij.indexid=pj.indexid and lower(ij.keyword) like lower(:Keyword) {1}", FirstName(searchType), If(searchLocID = "0", "", "and j.locationid=:Location"))
                 Else
                     strSearchSQL = String.Format("select b.indexid, b.phrasedisplay keyword,rownum numrow,c.jmarcid as bibid from(select a.*,rownum numrow from(select ij.indexid,ij.phrasedisplay, ij.phrasesort from lib_i{0} ij, lib_p{0} pj where pj.jmarcid in(select lib_srljmarcindex.jmarcid from lib_srljmarcindex where checkinid is not null)and ij.indexid = pj.indexid and lower(phrasesort) like lower(:Keyword)order by lpad(ij.numbersort, 10))a) b , lib_p{0} c, lib_srljfilter d where numrow<=:RowStop and numrow>=:RowStart {1} and b.indexid = c.indexid and c.jmarcid = d.jmarcid order by numrow",
-                            searchType.ToString,
+                            FirstName(searchType),
                             If(searchLocID = "0", "", " and d.locationid=:Location"))
-                    strFacetSQL = String.Format("select distinct pj.jmarcid from lib_i{0} ij, lib_p{0} pj join ({2}) facet on pj.jmarcid=facet.jmarcid left join lib_srljfilter j on pj.jmarcid=j.jmarcid where ij.indexid=pj.indexid and lower(ij.keyword) like lower(:Keyword) {1}", searchType.ToString, If(searchLocID = "0", "", "and j.locationid=:Location"), facetComma)
+                    strFacetSQL = String.Format("select distinct pj.jmarcid from lib_i{0} ij, lib_p{0} pj join ({2}) facet on pj.jmarcid=facet.jmarcid left join lib_srljfilter j on pj.jmarcid=j.jmarcid where ij.indexid=pj.indexid and lower(ij.keyword) like lower(:Keyword) {1}", FirstName(searchType), If(searchLocID = "0", "", "and j.locationid=:Location"), facetComma)
                 End If
 
             ' title_browse and title_import select records whose checkinid is null. The other
@@ -218,20 +218,20 @@ Public Class SearchBasicFmIssue
                     strTotalSQL = "select count(distinct ij.indexid) from lib_ijtitle ij, lib_pjtitle pj, lib_srljmarcindex c, lib_srljfilter d where lower(ij.phrasesort) like lower(:Keyword) and ij.indexid = pj.indexid and pj.jmarcid = c.jmarcid and c.jmarcid = d.jmarcid " & If(searchLocID = "0", "", " and d.locationid=:Location") & " and c.checkinid is null"
                     strFacetSQL = "select distinct pj.jmarcid from lib_ijtitle ij, lib_pjtitle pj left join lib_srljfilter j on pj.jmarcid=j.jmarcid where ij.indexid=pj.indexid and lower(ij.keyword) like lower(:Keyword) " & If(searchLocID = "0", "", "and j.locationid=:Location")
                 Else
-                    strFacetSQL = String.Format("select distinct pj.jmarcid from lib_i{0} ij, lib_p{0} pj join ({1}) facet on pj.jmarcid=facet.jmarcid left join lib_srljfilter j on pj.jmarcid=j.jmarcid where ij.indexid=pj.indexid and lower(ij.keyword) like lower(:Keyword) {2}", searchType.ToString, facetComma, If(searchLocID = "0", "", "and j.locationid=:Location"))
+                    strFacetSQL = String.Format("select distinct pj.jmarcid from lib_i{0} ij, lib_p{0} pj join ({1}) facet on pj.jmarcid=facet.jmarcid left join lib_srljfilter j on pj.jmarcid=j.jmarcid where ij.indexid=pj.indexid and lower(ij.keyword) like lower(:Keyword) {2}", FirstName(searchType), facetComma, If(searchLocID = "0", "", "and j.locationid=:Location"))
                 End If
 
             Case SearchFrom.issn_keyword, SearchFrom.issn_browse
                 If facetComma = "" Then
                     strSearchSQL = String.Format("select indexid, phrasedisplay keyword,hit from(select phrasedisplay, hit, ij.indexid, rownum as numrow from(select indexid,count(distinct jmarcid) as hit from(select ij.indexid,pj.jmarcid from lib_i{0} ij, lib_p{0} pj, lib_srljfilter jf, lib_srljmarcindex jm where ij.indexid = pj.indexid and jf.jmarcid = pj.jmarcid and (jf.jmarcid   =jm.jmarcid) and jm.checkinid is not null and lower(phrasedisplay) like lower(:Keyword) {1})group by indexid) indx,lib_i{0} ij where indx.indexid=ij.indexid order by lpad(ij.numbersort, 10),ij.phrasesort)where numrow<=:rowstop and numrow  >=:rowstart",
-                                    searchType.ToString,
+                                    FirstName(searchType),
                                     If(searchLocID = "0", "", "and jf.locationid=:Location"))
                     strTotalSQL = String.Format("select count(distinct ij.indexid) from lib_i{0} ij, lib_p{0} pj, lib_srljmarcindex c, lib_srljfilter d where lower(ij.phrasesort) like lower(:Keyword) and ij.indexid = pj.indexid and pj.jmarcid = c.jmarcid and c.jmarcid = d.jmarcid {1} and c.checkinid Is Not null",
-                                    searchType.ToString,
+                                    FirstName(searchType),
                                     If(searchLocID = "0", "", " and d.locationid=:Location"))
-                    strFacetSQL = String.Format("select distinct pj.jmarcid from lib_i{0} ij, lib_p{0} pj left join lib_srljfilter j on pj.jmarcid=j.jmarcid where ij.indexid=pj.indexid and lower(ij.keyword) like lower(:Keyword) {1}", searchType.ToString, If(searchLocID = "0", "", "and j.locationid=:Location"))
+                    strFacetSQL = String.Format("select distinct pj.jmarcid from lib_i{0} ij, lib_p{0} pj left join lib_srljfilter j on pj.jmarcid=j.jmarcid where ij.indexid=pj.indexid and lower(ij.keyword) like lower(:Keyword) {1}", FirstName(searchType), If(searchLocID = "0", "", "and j.locationid=:Location"))
                 Else
-                    strFacetSQL = String.Format("select distinct pj.jmarcid from lib_i{0} ij, lib_p{0} pj join ({1}) facet on pj.jmarcid=facet.jmarcid left join lib_srljfilter j on pj.jmarcid=j.jmarcid where ij.indexid=pj.indexid and lower(ij.keyword) like lower(:Keyword) {2}", searchType.ToString, facetComma, If(searchLocID = "0", "", "and j.locationid=:Location"))
+                    strFacetSQL = String.Format("select distinct pj.jmarcid from lib_i{0} ij, lib_p{0} pj join ({1}) facet on pj.jmarcid=facet.jmarcid left join lib_srljfilter j on pj.jmarcid=j.jmarcid where ij.indexid=pj.indexid and lower(ij.keyword) like lower(:Keyword) {2}", FirstName(searchType), facetComma, If(searchLocID = "0", "", "and j.locationid=:Location"))
                 End If
 
             Case SearchFrom.client_control_number
@@ -242,7 +242,7 @@ Public Class SearchBasicFmIssue
                     strTotalSQL = "select count(*)from lib_ijtitle a,lib_pjtitle b,lib_srljmarcindex c, lib_srljfilter d where lower(c.jmarcid) Like lower(:Keyword) and a.indexid   = b.indexid and b.jmarcid   = c.jmarcid and c.jmarcid = d.jmarcid " & If(searchLocID = "0", "", " and d.locationid=:Location") & " and c.checkinid Is Not null"
                     strFacetSQL = "select distinct pj.jmarcid from lib_ijtitle ij, lib_pjtitle pj left join lib_srljfilter j on pj.jmarcid=j.jmarcid where ij.indexid=pj.indexid and lower(ij.keyword) like lower(:Keyword) " & If(searchLocID = "0", "", "and j.locationid=:Location")
                 Else
-                    strFacetSQL = String.Format("select distinct pj.jmarcid from lib_i{0} ij, lib_p{0} pj join ({1}) facet on pj.jmarcid=facet.jmarcid left join lib_srljfilter j on pj.jmarcid=j.jmarcid where ij.indexid=pj.indexid and lower(ij.keyword) like lower(:Keyword) {2}", searchType.ToString, facetComma, If(searchLocID = "0", "", "and j.locationid=:Location"))
+                    strFacetSQL = String.Format("select distinct pj.jmarcid from lib_i{0} ij, lib_p{0} pj join ({1}) facet on pj.jmarcid=facet.jmarcid left join lib_srljfilter j on pj.jmarcid=j.jmarcid where ij.indexid=pj.indexid and lower(ij.keyword) like lower(:Keyword) {2}", FirstName(searchType), facetComma, If(searchLocID = "0", "", "and j.locationid=:Location"))
                 End If
 
             Case SearchFrom.title_import
@@ -251,7 +251,7 @@ Public Class SearchBasicFmIssue
                     strTotalSQL = "select count(*)from lib_ijtitle a,lib_pjtitle b,lib_srljmarcindex c, lib_srljfilter d where lower(c.jmarcid) Like lower(:Keyword) and a.indexid   = b.indexid and b.jmarcid   = c.jmarcid and c.jmarcid = d.jmarcid " & If(searchLocID = "0", "", " and d.locationid=:Location") & " and c.checkinid Is null"
                     strFacetSQL = "select distinct pj.jmarcid from lib_ijtitle ij, lib_pjtitle pj left join lib_srljfilter j on pj.jmarcid=j.jmarcid where ij.indexid=pj.indexid and lower(ij.keyword) like lower(:Keyword) " & If(searchLocID = "0", "", "and j.locationid=:Location")
                 Else
-                    strFacetSQL = String.Format("select distinct pj.jmarcid from lib_i{0} ij, lib_p{0} pj join ({1}) facet on pj.jmarcid=facet.jmarcid left join lib_srljfilter j on pj.jmarcid=j.jmarcid where ij.indexid=pj.indexid and lower(ij.keyword) like lower(:Keyword) {2}", searchType.ToString, facetComma, If(searchLocID = "0", "", "and j.locationid=:Location"))
+                    strFacetSQL = String.Format("select distinct pj.jmarcid from lib_i{0} ij, lib_p{0} pj join ({1}) facet on pj.jmarcid=facet.jmarcid left join lib_srljfilter j on pj.jmarcid=j.jmarcid where ij.indexid=pj.indexid and lower(ij.keyword) like lower(:Keyword) {2}", FirstName(searchType), facetComma, If(searchLocID = "0", "", "and j.locationid=:Location"))
                 End If
 
             Case SearchFrom.bibid_keyword
@@ -263,7 +263,7 @@ Public Class SearchBasicFmIssue
                     strTotalSQL = "select count(distinct f.bibid) from lib_bibinfo f left join lib_srlmarcholding i on f.bibid=i.bibid where substr(i.leader,6,1) <> 'd' and lower(f.bibid) like lower(:Keyword) " & If(searchLocID = "0", "", "and i.locationid=:Location and controlstatus<>0")
                     strFacetSQL = "select distinct f.bibid from lib_bibinfo f left join lib_srlmarcholding i on f.bibid=i.bibid where lower(f.bibid) like lower(:Keyword) " & If(searchLocID = "0", "", "and i.locationid=:Location and controlstatus<>0")
                 Else
-                    strSearchSQL = String.Format("select b.bibid, b.bibid keyword, b.title, b.bibstatusid from (select rownum mynum, a.* from (select distinct f.bibid, f.title, f.bibstatusid from lib_bibinfo f join ({1}) facet on f.bibid=facet.bibid left join lib_srlmarcholding i on f.bibid=i.bibid where substr(i.leader,6,1) <> 'd' and lower(f.bibid) like lower(:Keyword) {2} order by lower(f.bibid)) a where rownum<=:RowStop) b where mynum>=:RowStart order by keyword ", searchType.ToString, facetComma, If(searchLocID = "0", "", "and i.locationid=:Location and controlstatus<>0"))
+                    strSearchSQL = String.Format("select b.bibid, b.bibid keyword, b.title, b.bibstatusid from (select rownum mynum, a.* from (select distinct f.bibid, f.title, f.bibstatusid from lib_bibinfo f join ({1}) facet on f.bibid=facet.bibid left join lib_srlmarcholding i on f.bibid=i.bibid where substr(i.leader,6,1) <> 'd' and lower(f.bibid) like lower(:Keyword) {2} order by lower(f.bibid)) a where rownum<=:RowStop) b where mynum>=:RowStart order by keyword ", FirstName(searchType), facetComma, If(searchLocID = "0", "", "and i.locationid=:Location and controlstatus<>0"))
                     strTotalSQL = String.Format("select count(distinct f.bibid) from lib_bibinfo f join ({0}) facet on f.bibid=facet.bibid left join lib_srlmarcholding i on f.bibid=i.bibid where substr(i.leader,6,1) <> 'd' and lower(f.bibid) like lower(:Keyword) {1}", facetComma, If(searchLocID = "0", "", "and i.locationid=:Location and controlstatus<>0"))
                     strFacetSQL = String.Format("select distinct f.bibid from lib_bibinfo f join ({0}) facet on f.bibid=facet.bibid left join lib_srlmarcholding i on f.bibid=i.bibid where substr(i.leader,6,1) <> 'd' and lower(f.bibid) like lower(:Keyword) {1}", facetComma, If(searchLocID = "0", "", "and i.locationid=:Location and controlstatus<>0"))
                 End If
@@ -322,7 +322,7 @@ Public Class SearchBasicFmIssue
             Case title_alpha, title_browse_alpha
                 ' The table suffix is the member name with "_alpha" and "_browse" removed.
                 ' title_alpha and title_browse_alpha both read lib_ititle and lib_ptitle.
-                Dim fromTable As String = searchType.ToString().Replace("_alpha", "").Replace("_browse", "")
+                Dim fromTable As String = FirstName(searchType).Replace("_alpha", "").Replace("_browse", "")
                 If pageNo >= 1 Then
                     ' handle page down.
                     strSQL = String.Format("select phrasedisplay keyword,bibid, hit, hhit, indexid from (select phrasedisplay, bibid, hit, hhit, indexid, rownum numrow from (select phrasedisplay, bibid, hit,hhit, iT.indexid from (select indexid, bibid, count(distinct bibid) hit,count(distinct holdingID) hhit from (select  iT.indexid, pT.bibid,h.holdingID from lib_i{0} iT, lib_p{0} pT, lib_srlmarcholding h where iT.indexid = pT.indexid and nlssort(lpad(numbersort,10)||phrasesort, 'nls_sort=''THAI_DICTIONARY''') >= nlssort(lpad(lower(trim(regexp_substr(:Keyword1, '^([1-9][0-9]*)'))),10) || lower(trim(regexp_replace(:Keyword2, '^([1-9][0-9]*)'))), 'nls_sort=''THAI_DICTIONARY''') {1} and iT.indexid = pT.indexid and pT.bibid = H.bibid and substr(leader,6,1) <> 'd') group by indexid,bibid) indx, lib_i{0} iT where indx.indexid = iT.indexid order by lpad(iT.numbersort, 10), iT.phrasesort))where (numrow >= :RowStart) and (numrow <= :RowStop) ", fromTable, If(searchLocID = "0", "", "and h.locationid= :Location"))
@@ -335,7 +335,7 @@ Public Class SearchBasicFmIssue
                 'ILL
             Case ill_keyword_alpha, ill_browse_alpha
                 ' ill_keyword_alpha becomes "ill_keyword" and ill_browse_alpha becomes "ill".
-                Dim fromTable As String = searchType.ToString().Replace("_alpha", "").Replace("_browse", "").Replace("_import", "")
+                Dim fromTable As String = FirstName(searchType).Replace("_alpha", "").Replace("_browse", "").Replace("_import", "")
                 If pageNo >= 1 Then
                     ' handle page down.
                     strSQL = String.Format("select phrasedisplay keyword,jmarcid bibid ,indexid from(select phrasedisplay,jmarcid,indexid,rownum numrow from(select phrasedisplay,jmarcid,IT.indexid from(select indexid, jmarcid from(select/*+ USE_MERGE(PT,IT) */IT.indexid,PT.jmarcid from lib_srljfilter jF,lib_i{0} IT, lib_p{0} PT Left Join lib_srljmarcindex i On PT.jmarcid = i.jmarcid where IT.indexid = PT.indexid And i.jmarcid = jf.jmarcid And i.checkinid is not null And nlssort(lpad(IT.numbersort,10)||IT.phrasesort, 'nls_sort=''THAI_DICTIONARY''') >= nlssort(lpad(lower(trim(regexp_substr(:Keyword1,'^([1-9][0-9]*)'))),10)|| lower(trim(regexp_replace(:Keyword2,'^([1-9][0-9]*)'))), 'nls_sort=''THAI_DICTIONARY''')" & {"", "and jF.locationid=:Location"}(If(searchLocID = "0", 0, 1)) & ")) indx,lib_i{0} IT where indx.indexid = IT.indexid order by lpad(IT.numbersort, 10),iT.phrasesort))where(numrow >= : RowStart)And (numrow <= :RowStop) ",
@@ -354,7 +354,7 @@ Public Class SearchBasicFmIssue
                 ' The suffixes are removed in order. title_browse_alpha_import becomes "title",
                 ' ill_import_browse_alpha becomes "ill", issn_keyword_alpha becomes "issn_keyword"
                 ' and issn_browse_alpha becomes "issn".
-                Dim fromTable As String = searchType.ToString().Replace("_alpha", "").Replace("_browse", "").Replace("_import", "")
+                Dim fromTable As String = FirstName(searchType).Replace("_alpha", "").Replace("_browse", "").Replace("_import", "")
                 If pageNo >= 1 Then
                     ' handle page down.
                     strSQL = String.Format("select phrasedisplay keyword, hit, indexid from (select phrasedisplay, hit, indexid, rownum numrow from (select phrasedisplay, hit, iT.indexid from (select indexid, count(distinct jmarcid) hit from (select /*+ USE_MERGE(PT,IT) */ iT.indexid, pT.jmarcid from lib_srljfilter jF,lib_i{0} iT, lib_p{0} pT left join lib_srljmarcindex i on pT.jmarcid = i.jmarcid where iT.indexid = pT.indexid  and i.jmarcid = jf.jmarcid And i.checkinid is not null and nlssort(lpad(IT.numbersort,10)||IT.phrasesort, 'nls_sort=''THAI_DICTIONARY''') >= nlssort(lpad(lower(trim(regexp_substr(:Keyword1, '^([1-9][0-9]*)'))),10) || lower(trim(regexp_replace(:Keyword2, '^([1-9][0-9]*)'))), 'nls_sort=''THAI_DICTIONARY''') {1}) group by indexid) indx, lib_i{0} iT where indx.indexid = iT.indexid order by lpad(iT.numbersort, 10), iT.phrasesort)) where (numrow >= :RowStart) and (numrow <= :RowStop)", fromTable, If(searchLocID = "0", "", "and i.locationid=:Location"))
