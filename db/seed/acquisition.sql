@@ -254,7 +254,8 @@ insert into lib_acqsuggestion (sgid, sgtitle, sgauthor, sgisbn, sgpublisher, sgy
  (7, 'คู่มือการทำรายการทรัพยากรสารสนเทศ', 'นันทา วิทวุฒิศักดิ์', '9786160000048', 2, '2564', '2', 2, 300, 300, 'ใช้ในงานวิเคราะห์หมวดหมู่', '25691206', '150000', 1, 1, 0, 2001, 1, 1, 0, 'tha', 3, 1, 'เล่ม'),
  (8, 'Digital Preservation', 'Adrian Brown', '9781856047555', 2, '2013', '1', 1, 2400, 2400, 'Reference', '25691207', '160000', 1, 1, 0, 2002, 1, 1, 0, 'eng', 3, 1, 'copy'),
  (9, 'การจัดการความรู้ในองค์กร', 'บุญดี บุญญากิจ', '9786160000055', 2, '2563', '1', 2, 250, 250, 'ใช้ประกอบการอบรม', '25691207', '160000', 1, 1, 0, 2002, 1, 1, 0, 'eng', 3, 1, 'copy'),
- (10, 'Library Data Management', 'Kristin Briney', '9781784271039', 2, '2021', '1', 1, 990, 990, 'Reference', '25691207', '160000', 1, 1, 0, 2002, 1, 1, 0, 'eng', 3, 1, 'copy');
+ (10, 'Library Data Management', 'Kristin Briney', '9781784271039', 2, '2021', '1', 1, 990, 990, 'Reference', '25691207', '160000', 1, 1, 0, 2002, 1, 1, 0, 'eng', 3, 1, 'copy'),
+ (11, 'การออกแบบห้องสมุดสมัยใหม่', 'ธนา ใจดี', '9786160000062', 2, '2021', '1', 1, 990, 990, 'Reference', '25691207', '160000', 1, 1, 0, 2002, 1, 1, 0, 'tha', 3, 1, 'เล่ม');
 
 -- A title the library already holds (the program's own id forms b######## and i########, which
 -- the acquisition and cataloguing code count on when they number the next record and item): the
