@@ -278,8 +278,10 @@ Partial Public Class UcCashResources
     ''' </summary>
     Private Sub dgvSuggestion_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgvSuggestion.SelectionChanged
         If dgvSuggestion.CurrentRow Is Nothing OrElse SGDT Is Nothing Then Exit Sub
-        ACQBIBID = dgvSuggestion.CurrentRow.Cells("ColACQBIBID").Value.ToString
-        ITEMUPID = dgvSuggestion.CurrentRow.Cells("Colupid").Value.ToString
+        ' The current row may still be being filled (ShowRows adds it before setting its cells).
+        ACQBIBID = Convert.ToString(dgvSuggestion.CurrentRow.Cells("ColACQBIBID").Value)
+        If ACQBIBID = "" Then Exit Sub
+        ITEMUPID = Convert.ToString(dgvSuggestion.CurrentRow.Cells("Colupid").Value)
         For Each row As DataRow In SGDT.Select("acqbibid = " & ACQBIBID)
             If row("upid").ToString <> ITEMUPID Then Continue For
             SelectValue(cmbMatType, row("mattypeid").ToString)

@@ -369,6 +369,41 @@ Public Class AcqJobTests
     End Sub
 
     <Fact>
+    Public Sub A15_TitleBoughtWithCashOnARequisitionCharged()
+        Dim acqbibid = SendSuggestion("11")
+        Dim selection = Open("selectacq")
+        Tick(Field(Of DataGridView)(selection, "dgvSuggestion"), "ColACQBIBID", acqbibid)
+        Session.Answering("Yes", Sub() Session.Raise(selection, "btnCash_Click", Nothing, EventArgs.Empty))
+        selection.Close()
+        Dim form As Form = Nothing
+        Session.Answering("OK", Sub()
+                                    menu.CallShortcut("Acquisition.FrmCash", New String() {})
+                                    form = BelsaVik.PublicVar.MainForm.ActiveMdiChild
+                                End Sub)
+        Dim page = Field(Of UserControl)(form, "objCashResource")
+        Tick(Field(Of DataGridView)(page, "dgvSuggestion"), "ColACQBIBID", acqbibid)
+        Dim fill = New Dictionary(Of String, Action(Of Form)) From {
+            {"FrmCreateCashRequistion", Sub(d)
+                                            Global.Acquisition.ComboValue.SelectValue(Field(Of ComboBox)(d, "cmbVendor"), 1)
+                                            Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                            Field(Of TextBox)(d, "txtInvoice").Text = "CASH-001"
+                                            Field(Of TextBox)(d, "txtReason").Text = "ใช้ในการเรียนการสอนภาคการศึกษานี้"
+                                            Session.Raise(d, "btnSelectBudget_Click", Nothing, EventArgs.Empty)
+                                            Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                            If d.Visible Then d.Close()
+                                        End Sub},
+            {"DlgSelectBudget2", Sub(d)
+                                     Dim g = Field(Of DataGridView)(d, "tgvBudget")
+                                     g.CurrentCell = g.Rows(0).Cells(0)
+                                     Session.Raise(d, "btnOK_Click", Nothing, EventArgs.Empty)
+                                 End Sub}}
+        Dim asked = Run("Yes", Sub() Session.Raise(page, "btnCashReq_Click", Nothing, EventArgs.Empty), fill)
+        Assert.Contains("โปรดระบุเลขที่ใบเสร็จ", asked)
+        Assert.True(Scalar("select count(*) from lib_acqcashrequistionitem c join lib_acqitem i on c.acqitemid = i.acqitemid where i.acqbibid = :b", New SQLParam(":b", acqbibid)) = "1", String.Join(" | ", asked))
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub A18_NewVendorSavedAfterItsMissingNameIsAskedFor()
         Dim form = Open("Node7")
         Dim page = Field(Of UserControl)(form, "page")
