@@ -24,3 +24,13 @@ insert into lib_ddcosttype (ddcosttypeid, ddcosttype, ddcosttyperate, ddcosttype
 insert into lib_cirfintype (cirfintypeid, cirfintypename) select 3, 'เติมเงิน' from dual where not exists (select 1 from lib_cirfintype where cirfintypeid = 3);
 insert into lib_cirfintype (cirfintypeid, cirfintypename) select 4, 'คืนเงิน' from dual where not exists (select 1 from lib_cirfintype where cirfintypeid = 4);
 insert into lib_cirfintype (cirfintypeid, cirfintypename) select 5, 'ยกเลิกรายการ' from dual where not exists (select 1 from lib_cirfintype where cirfintypeid = 5);
+-- The acquisition and budget documents' page (A4, cm) and type settings of the seeded locations (CL 1, BR 2): the budget
+-- screens lay their reports out from them (DocumentLayout) and the acquisition policy edits them.
+insert into lib_acqdocumentsetting (locationid, pagewidth, pageheight, marginleft, marginright, margintop, marginbottom,
+    envelopewidth, envelopeheight, fontname, fontsize, enfontname, enfontsize, logowidth, logoheight, logoleft, logocenter, logoright,
+    titlesize, titleleft, titlecenter, titleright, titlebold, titleregular, titleitalic, titleunderline,
+    docnosize, docnoleft, docnocenter, docnoright, docnobold, docnoregular, docnoitalic, docnounderline,
+    datesize, dateleft, datecenter, dateright, datebold, dateregular, dateitalic, dateunderline)
+select locationid, 21, 29.7, 2, 1.5, 1.5, 1.5, 22, 11, 'Tahoma', 12, 'Tahoma', 12, 2, 2, 1, 0, 0,
+    16, 0, 1, 0, 1, 0, 0, 0, 12, 1, 0, 0, 0, 1, 0, 0, '12', '0', '0', '1', '0', '1', '0', '0'
+from (select 1 as locationid from dual union all select 2 from dual) l;

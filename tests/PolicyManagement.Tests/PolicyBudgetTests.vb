@@ -23,7 +23,7 @@ Partial Public Class PolicyJobTests
         Session.Find(Of CheckBox)(form, "ckbTransfer").Checked = True
         Dim approval = IO.Path.Combine(IO.Path.GetTempPath, "approval.docx")
         IO.File.WriteAllText(approval, "approved")
-        Dim filled = False, picked = False, saved = False
+        Dim filled = False, picked = False, saved = False, printed As String = ""
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
@@ -47,14 +47,20 @@ Partial Public Class PolicyJobTests
                                    End If
                                Next
                            End Sub
-        ' The confirmation is answered Yes, the offer to print the transfer No; the save that shows
-        ' them runs inside the first timer's tick, so a second timer answers.
+        ' The confirmation and the offer to print the transfer are answered Yes, and the document
+        ' read and closed; the save that shows them runs inside the first timer's tick, so a second
+        ' timer answers.
         Dim answers As New Timer With {.Interval = 200}
         AddHandler answers.Tick, Sub()
-                                     For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType.FullName.Contains("MessageBox")).ToList
-                                         Dim text = CStr(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
-                                         Dim answer = If(text.Contains("พิมพ์"), "No", "Yes")
-                                         f.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = answer).PerformClick()
+                                     For Each f In Application.OpenForms.Cast(Of Form).ToList
+                                         If f.GetType.FullName.Contains("MessageBox") Then
+                                             f.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick()
+                                         ElseIf TypeOf f Is PolicyManagement.FrmBudgetDoc AndAlso f.Visible Then
+                                             Dim viewer = Session.Find(Of Microsoft.Reporting.WinForms.ReportViewer)(f, "ReportViewer1")
+                                             Dim page = Xml.Linq.XDocument.Load(viewer.LocalReport.ReportPath).Descendants.First(Function(x) x.Name.LocalName = "PageWidth").Value
+                                             printed = page & "|" & CType(viewer.LocalReport.DataSources(0).Value, DataTable).Rows.Count
+                                             f.Close()
+                                         End If
                                      Next
                                  End Sub
         t.Start()
@@ -65,6 +71,8 @@ Partial Public Class PolicyJobTests
             t.Stop()
             answers.Stop()
         End Try
+        ' The transfer document is laid out on the location's A4 page with the transfer.
+        Assert.Equal("21cm|1", printed)
         Assert.Equal(transfers + 1, Val(Scalar("select count(*) from lib_acqtransfer where tnfamount=1000")))
         ' The receiving unit gains the amount and the giving unit's reserve loses it, once.
         Assert.Equal(before + 2000, Val(Scalar("select balance from lib_acqunitpolicy where upid=2")) - Val(Scalar("select balancetemp from lib_acqunitpolicy where upid=1")))
