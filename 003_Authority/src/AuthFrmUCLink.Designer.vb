@@ -498,6 +498,8 @@ Partial Class AuthFrmUCLink
         'txtSearchAuth
         Me.txtSearchAuth.Name = "txtSearchAuth"
         Me.txtSearchAuth.Size = New System.Drawing.Size(250, 31)
+        ' Mono sizes a toolbar text box to its text (an empty one to nothing); its box keeps this width.
+        Me.txtSearchAuth.TextBox.MinimumSize = New System.Drawing.Size(Me.txtSearchAuth.Width, 0)
         'ToolStripDropDownButton1
         Me.ToolStripDropDownButton1.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
         Me.ToolStripDropDownButton1.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text

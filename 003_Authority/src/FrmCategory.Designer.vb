@@ -285,6 +285,8 @@ Partial Class FrmCategory
         Me.SearchCateBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.SearchCateBox.Name = "SearchCateBox"
         resources.ApplyResources(Me.SearchCateBox, "SearchCateBox")
+        ' Mono sizes a toolbar text box to its text (an empty one to nothing); its box keeps this width.
+        Me.SearchCateBox.TextBox.MinimumSize = New System.Drawing.Size(Me.SearchCateBox.Width, 0)
         '
         'tsbSearchCate
         '
@@ -455,6 +457,7 @@ Partial Class FrmCategory
         Me.SearchSubCateBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.SearchSubCateBox.Name = "SearchSubCateBox"
         resources.ApplyResources(Me.SearchSubCateBox, "SearchSubCateBox")
+        Me.SearchSubCateBox.TextBox.MinimumSize = New System.Drawing.Size(Me.SearchSubCateBox.Width, 0)
         '
         'tsbSearchSubCate
         '
@@ -631,6 +634,7 @@ Partial Class FrmCategory
         Me.SearchSubjectBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.SearchSubjectBox.Name = "SearchSubjectBox"
         resources.ApplyResources(Me.SearchSubjectBox, "SearchSubjectBox")
+        Me.SearchSubjectBox.TextBox.MinimumSize = New System.Drawing.Size(Me.SearchSubjectBox.Width, 0)
         '
         'tsbSearchSubject
         '
