@@ -269,3 +269,7 @@ insert into lib_item (itemid, barcode, bibid, callno, itemclassid, collectionid,
 -- 1 moves the real and the reserved balance, 2 the real one, 3 the reserved one.
 insert into lib_acqtransactiontype (tstypeid, tstypedetail, negflag, inserttype) values
  (9, 'ตัดงบประมาณประมาณการ', 1, 3), (10, 'ตรวจรับ', 1, 2), (15, 'คืนงบประมาณ', 0, 3), (16, 'ตัดงบเพิ่ม', 1, 3), (17, 'ค่าใช้จ่ายเพิ่มเติม', 1, 1);
+
+-- The patron types that may suggest and register titles at the central library (the officer's own
+-- patron record is of type 1).
+insert into lib_acqpossuggest (positionid, locationid) values (1, 1);
