@@ -203,9 +203,11 @@ Public Class FrmAddSrlItem
             sRef.Transaction = sTran
             Try
                 If acqbibid = "" Then
-                    strSQL = "SELECT nvl(max(acqbibid),'0') FROM lib_acqbib"
+                    ' The id from the sequence the other screens number titles and copies by (the
+                    ' highest id + 1 was taken again by the sequence's next title).
+                    strSQL = "SELECT lib_acqbib_seq.nextval FROM dual"
                     Dim dbAcqbibid As New DbExecute
-                    msgtxt = CInt(dbAcqbibid.GetResult(strSQL)) + 1
+                    msgtxt = CInt(dbAcqbibid.GetResult(strSQL))
 
                     strSQL = "insert into lib_acqbib(acqbibid,title,isbn,mattypeid,publisherid,bibid"
                     strSQL &= ",newbibflag,langcode,prioid,reason,patronid"
@@ -243,9 +245,9 @@ Public Class FrmAddSrlItem
                     msgtxt = acqbibid
                 End If
 
-                strSQL = "SELECT nvl(max(acqitemid),'0') FROM lib_acqitem"
+                strSQL = "SELECT lib_acqitem_seq.nextval FROM dual"
                 Dim dbReadMaxTitleId As New DbExecute
-                tempid = CInt(dbReadMaxTitleId.GetResult(strSQL)) + 1
+                tempid = CInt(dbReadMaxTitleId.GetResult(strSQL))
 
                 strSQL = "insert into lib_acqitem(acqitemid,acqbibid,price,netprice,discount,locationid,processid,acqtypeid,patronid"
                 strSQL &= ",origin"

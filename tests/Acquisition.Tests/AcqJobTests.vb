@@ -251,6 +251,34 @@ Public Class AcqJobTests
     End Sub
 
     <Fact>
+    Public Sub A25_JournalSubscriptionRecordedAfterItsIssnIsAskedFor()
+        Dim form = Open("srlMember")
+        Dim tabs = Field(Of TabControl)(form, "TabControl1")
+        Run("OK", Sub() tabs.SelectedIndex = 1)
+        Dim page = Field(Of UserControl)(form, "objMnMember")
+        Dim fill = New Dictionary(Of String, Action(Of Form)) From {
+            {"FrmAddSrlItem", Sub(d)
+                                  Field(Of TextBox)(d, "txtBookTitle").Text = "วารสารการจัดการสารสนเทศ"
+                                  Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                  Field(Of TextBox)(d, "txtISBN").Text = "0125-1234"
+                                  Field(Of TextBox)(d, "txtPrice").Text = "1200"
+                                  Field(Of TextBox)(d, "txtNetprice").Text = "1000"
+                                  Session.Raise(d, "btnSelectBudget_Click", Nothing, EventArgs.Empty)
+                                  Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                  If d.Visible Then d.Close()
+                              End Sub},
+            {"DlgSelectBudget2", Sub(d)
+                                     Dim g = Field(Of DataGridView)(d, "tgvBudget")
+                                     g.CurrentCell = g.Rows(0).Cells(0)
+                                     Session.Raise(d, "btnOK_Click", Nothing, EventArgs.Empty)
+                                 End Sub}}
+        Dim asked = Run("Yes", Sub() Session.Raise(page, "tsbNew_Click", Nothing, EventArgs.Empty), fill)
+        Assert.Contains("โปรดระบุ ISSN", asked)
+        Assert.True(Scalar("select count(*) from lib_acqitem i join lib_acqbib b on i.acqbibid = b.acqbibid where b.title = 'วารสารการจัดการสารสนเทศ'") <> "0", String.Join(" | ", asked))
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub A03_KeywordFindsTheSuggestionAndTheCatalogueRecord()
         Dim form = Open("ResourceRecord")
         Dim asked = Session.Answering("OK", Sub() Session.Raise(form, "btSearch_Click", Nothing, EventArgs.Empty))
