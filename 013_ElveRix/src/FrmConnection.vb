@@ -129,7 +129,8 @@ Public NotInheritable Class FrmConnection
             ' ColDefault has no data property, so its tick is rebuilt from the hidden ColUsed
             ' value on every paint.
             .Cells(ColDefault.Name).Value = (CStr(.Cells(ColUsed.Name).Value) = "1")
-            dgvConnection.RefreshEdit()
+            ' Mono's RefreshEdit throws when the current cell (a check box) has no editing control.
+            If dgvConnection.EditingControl IsNot Nothing Then dgvConnection.RefreshEdit()
         End With
     End Sub
 
