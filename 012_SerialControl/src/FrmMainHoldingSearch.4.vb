@@ -131,7 +131,7 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
                 Case Else
                     isSerialMode = False
             End Select
-            strFrom = searchBasic.searchPart.searchType.ToString
+            strFrom = FirstName(searchBasic.searchPart.searchType)
             If resultRecord IsNot Nothing AndAlso resultRecord.Count > 0 Then 'ตรวจสอบ เงื่อนไขถ้า มีผลการสืบค้น
                 Dim no As Integer = 0
                 'ตรวจสอบ search mode

@@ -42,7 +42,7 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
                     dt = db.GetRows(strSQL, New SQLParam(":indexID", indexID, OracleDbType.Varchar2, 100))
                 Case Else
                     '------ SELECT part ------
-                    colmunName = searchType.ToString.Replace("_alpha", "").Replace("_browse", "").Replace("_info", "")
+                    colmunName = FirstName(searchType).Replace("_alpha", "").Replace("_browse", "").Replace("_info", "")
 
                     strSQL = "select a.title, a.bibid,h.holdingid, locationinitial||' - '||locationnamethai locationname "
                     strSQL &= "from lib_bibinfo a,lib_srlmarcholding h,lib_location l , lib_i" & colmunName & " iT, lib_p" & colmunName & " pT "
@@ -159,7 +159,7 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
                 ' "_alpha", "_browse" and "_info" are removed from the enum name, and the rest
                 ' becomes part of a table name. A table name cannot be a bind parameter, so it is
                 ' concatenated, while indexID stays bound.
-                colmunName = searchType.ToString.Replace("_alpha", "").Replace("_browse", "").Replace("_info", "")
+                colmunName = FirstName(searchType).Replace("_alpha", "").Replace("_browse", "").Replace("_info", "")
         End Select
 
         Select Case searchType
