@@ -23,6 +23,10 @@ insert ignore into lib_parameter (`key`, value) values ('InsureType', '0');
 
 insert into lib_location (locationid, locationinitial, locationnamethai, locationnameeng, locationstatus, locationtel, lostday)
   select 2, 'BR', 'ห้องสมุดสาขา', 'Branch Library', 1, '02-000-0002', '14' from dual where not exists (select 1 from lib_location where locationid = 2);
+-- Its default zone, as the location screen (011 FrmLocation) gives each new location: the first
+-- login's registration window offers this branch first, and a location without a zone can't register.
+insert into lib_vtczone (vtczoneid, vtczonename, vtczonedescription, vtccheckdel, locationid, vtczonestatus)
+  select 2, 'default zone', 'default zone', 0, 2, 1 from dual where not exists (select 1 from lib_vtczone where locationid = 2);
 insert into lib_returnpolicy (locationid, returnfrom) values (1, 2);
 insert into lib_returnpolicy (locationid, returnfrom) values (2, 1);
 insert into lib_locationpolicy (dayofweek, locationid, holflag, timeopen, timeclose, timeopenrcheckout, timeclosercheckout, timeopenrcheckin, timeclosercheckin)
