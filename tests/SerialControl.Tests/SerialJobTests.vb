@@ -206,8 +206,9 @@ Public Class SerialJobTests
 
     ''' <summary>
     ''' E06: the vendor's late June issue is claimed (refused while none is ticked): the letter is built
-    ''' from the branch's claim letter, printed, the e-mail drafted to the vendor (refused without a
-    ''' password), and the issue is claimed with a new expected date and found in the claim history.
+    ''' from the branch's claim letter, printed, the e-mail to the vendor sent (refused without a
+    ''' password) through the mail server's port 587 with STARTTLS, and the issue is claimed with a
+    ''' new expected date and found in the claim history.
     ''' </summary>
     <Fact>
     Public Sub ALateIssueIsClaimedByLetterAndEmail()
@@ -223,6 +224,9 @@ Public Class SerialJobTests
         Session.Raise(claim, "BntPrint_Click", Nothing, EventArgs.Empty)
         Assert.Equal("เรื่อง ขอทวงวารสารที่ยังไม่ได้รับ", Session.Find(Of TextBox)(claim, "TxtTitle").Text)
         Dim mailTo As String = "", letter As String = ""
+        ' The mail sink's Maildir (stubs/files/serve.sh), under the repository's out/.
+        Dim maildir As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(SerialJobTests).Assembly.Location), "..", "..", "..", "..", "out", "servers", "mail", "new")
+        Dim before = IO.Directory.GetFiles(maildir)
         WithDialog(Of SerialControl.FrmPrintdocClaim)(
             Sub(p)
                 letter = IO.File.ReadAllText(CType(p.GetType.GetField("EmailFile", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(p), String))
@@ -230,12 +234,18 @@ Public Class SerialJobTests
                     Sub(d)
                         mailTo = Session.Find(Of TextBox)(d, "TxtTo").Text
                         said.AddRange(Session.Answering("OK", Sub() Session.Raise(d, "BtnSent_Click", Nothing, EventArgs.Empty)))
+                        Session.Find(Of TextBox)(d, "TextPassword").Text = "claim"
+                        said.AddRange(Session.Answering("OK", Sub() Session.Raise(d, "BtnSent_Click", Nothing, EventArgs.Empty)))
                         d.Close()
                     End Sub, Sub() said = Session.Answering("Yes", Sub() Session.Raise(p, "BtnClose_Click", Nothing, EventArgs.Empty)))
             End Sub, Sub() Session.Raise(claim, "BntPrintDoc_Click", Nothing, EventArgs.Empty))
         Assert.Contains("Journal of Library Science", letter)
         Assert.Equal("orders@thaijournals.example", mailTo)
         Assert.Contains("กรุณาระบุรหัสผ่านอีเมล์", said)
+        Assert.Contains("ส่งอีเมล์และบันทึกประวัติการส่งอีเมล์ทวงเรียบร้อยแล้ว", said)
+        Dim mail As String = IO.File.ReadAllText(IO.Directory.GetFiles(maildir).Except(before).Single)
+        Assert.Contains("To: orders@thaijournals.example", mail)
+        Assert.Contains("port 587 with ESMTPSA", mail)
         Assert.Equal("31", Scalar("select checkstatus from lib_srlcheckin where checkinid=6"))
         Dim list As String = Scalar("select claimlstid from lib_srlclaimlst where checkinid=6")
         Assert.Equal({"1", "1", "5"}, {Scalar("select printflag from lib_srlclaimlst where checkinid=6"), Scalar("select count(*) from lib_srlclaimhistory where claimlstid=:c", New SQLParam(":c", list)), Scalar("select vdid from lib_srlclaimhistory where claimlstid=:c", New SQLParam(":c", list))})
