@@ -142,6 +142,7 @@ Public Class frmSetAcqTypePolicy
                 dlgSetTypePolicy.IDType.Text = Rowi.Cells("ColID").Value.ToString
                 dlgSetTypePolicy.tbNameThai.Text = Rowi.Cells("ColTypeThai").Value.ToString
                 dlgSetTypePolicy.tbNameEng.Text = Rowi.Cells("ColTypeEng").Value.ToString
+                dlgSetTypePolicy.tbDecription.Text = Rowi.Cells("ColDecription").Value.ToString
                 If Rowi.Cells("ColConFlag").Value.ToString = "1" Then
                     dlgSetTypePolicy.cbContinue.Checked = True
                 Else

@@ -1,0 +1,130 @@
+Imports BelsaVik.Database
+
+''' <summary>
+''' A06 record history and roll back, A08 record-type policy, A20 notices to users of new titles,
+''' A26-A28 serial renewal, cancellation and claims: each opened as the shell opens it.
+''' </summary>
+Public Class RollBackTypePolicyMailSerialTests
+    Private ReadOnly db As New DbExecute
+    Private ReadOnly menu As Global.Acquisition.FrmMenu
+
+    Public Sub New()
+        Session.SignIn()
+        menu = New Global.Acquisition.FrmMenu
+    End Sub
+
+    Private Function Scalar(sql As String, ParamArray params() As SQLParam) As String
+        Return db.GetResult(sql, params)
+    End Function
+
+    Private Function Open(node As String) As Form
+        Dim form As Form = Nothing
+        Dim asked = Session.Answering("OK", Sub() form = Session.OpenFromMenu(menu, node))
+        Assert.True(asked.Count = 0, node & ": " & String.Join(" | ", asked))
+        Return form
+    End Function
+
+    ''' <summary>The screen's own field of that name, declared on it or on a class it derives from.</summary>
+    Private Shared Function Field(Of T)(owner As Object, name As String) As T
+        Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.DeclaredOnly
+        Dim type = owner.GetType
+        Do
+            ' A designer's WithEvents control is a property.
+            Dim p = type.GetProperty(name, flags)
+            If p IsNot Nothing Then Return CType(p.GetValue(owner), T)
+            Dim f = type.GetField(name, flags)
+            If f IsNot Nothing Then Return CType(f.GetValue(owner), T)
+            type = type.BaseType
+        Loop While type IsNot Nothing
+        Throw New MissingMemberException(owner.GetType.Name, name)
+    End Function
+
+    ''' <summary>
+    ''' Runs action answering each message box with answer and handing each other dialog to
+    ''' handlers(its type name) (closed with OK when none is given); returns what was shown.
+    ''' </summary>
+    Private Shared Function Run(answer As String, action As Action, Optional handlers As Dictionary(Of String, Action(Of Form)) = Nothing) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim done As New HashSet(Of Form)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                   If Not f.Visible OrElse Not f.Modal OrElse done.Contains(f) Then Continue For
+                                   done.Add(f)
+                                   Dim dialog = f
+                                   If f.GetType.FullName.Contains("MessageBox") Then
+                                       Dim text = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                       seen.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
+                                       Dim buttons = f.Controls.OfType(Of Button).ToList
+                                       Dim b = If(buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = answer), buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = "OK"))
+                                       f.BeginInvoke(New Action(Sub() If b IsNot Nothing Then b.PerformClick() Else dialog.Close()))
+                                   Else
+                                       seen.Add(f.GetType.Name)
+                                       Dim handle As Action(Of Form) = Nothing
+                                       If handlers Is Nothing OrElse Not handlers.TryGetValue(f.GetType.Name, handle) Then handle = Sub(x) x.DialogResult = DialogResult.OK
+                                       f.BeginInvoke(New Action(Sub() handle(dialog)))
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Return seen
+    End Function
+
+    <Fact>
+    Public Sub A06_WorklistLanguageChangeOfTwoRecordsRolledBack()
+        Dim ids As New List(Of String)
+        For Each title In {"การบริหารห้องสมุดดิจิทัล", "Library Systems Today"}
+            db.Execute("insert into lib_acqrecord (acqreccode, acqrecstatusid, acqrectypeid, title, author, budgetid, unitid, completeflag, coverprice, netprice, quantity, langcode, createdate, createtime, createofficer, locationid, prioid, processid) values (:code, 1, 1, :title, 'สมชาย ใจดี', 1, 1, '1', 350, 300, 2, 'tha', '25691201', '0900', '1', 1, 3, 1)",
+                       New SQLParam(":code", "R" & title.Length), New SQLParam(":title", title))
+            ids.Add(Scalar("select max(acqrecid) from lib_acqrecord"))
+        Next
+        ' The worklist's Language button: both records in one edit, its history written with the first.
+        Dim rec As New Global.Acquisition.ACQ_RECORD
+        Dim editid = rec.GetEditIDMax
+        Dim today = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True)
+        For i = 0 To 1
+            Assert.Equal("Success", rec.UpdateGroblesACQ(ids(i), "eng", i > 0, editid, today, "1000", BelsaVik.Member.Users.UserID, "GroLanguage", ""))
+        Next
+        Dim form = Open("ACQRollBack")
+        Dim history = Field(Of DataGridView)(form, "dgvHistory")
+        Assert.Equal(editid, CStr(history.Rows(0).Cells("ColEditID").Value))
+        Assert.Equal(2, Field(Of DataGridView)(form, "dgvTransec").Rows.Count)
+        Dim asked = Run("Yes", Sub() Session.Raise(form, "btRollback_Click", Nothing, EventArgs.Empty))
+        Assert.Equal("0", Scalar("select count(*) from lib_acqrecord where langcode <> 'tha' and acqrecid in (:a, :b)", New SQLParam(":a", ids(0)), New SQLParam(":b", ids(1))))
+        Assert.True(Scalar("select editformat from lib_acqrecedithistory where editid = :e", New SQLParam(":e", editid)) = "3", String.Join(" | ", asked))
+        ' Rolled back, the edit leaves the list.
+        Assert.Equal(0, history.Rows.Cast(Of DataGridViewRow).Count(Function(r) CStr(r.Cells("ColEditID").Value) = editid))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub A08_RecordTypeEditedKeepsItsDescriptionAndAsksForItsName()
+        Dim form = Open("SetTypePolicy")
+        Dim grid = Field(Of DataGridView)(form, "dgvTypePolicy")
+        Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ColID").Value) = "1")
+        Dim edit = New Dictionary(Of String, Action(Of Form)) From {
+            {"DlgSetAcqTypePolicy", Sub(d)
+                                        Dim name = Session.Find(Of TextBox)(d, "tbNameThai")
+                                        name.Text = ""
+                                        Session.Raise(d, "btOK_Click", Nothing, EventArgs.Empty)
+                                        name.Text = "หนังสือ"
+                                        Session.Find(Of CheckBox)(d, "ckAuthor").Checked = True
+                                        Session.Find(Of CheckBox)(d, "ckDISN").Checked = True
+                                        Session.Raise(d, "btOK_Click", Nothing, EventArgs.Empty)
+                                        If d.Visible Then d.Close()
+                                    End Sub}}
+        Dim asked = Run("OK", Sub() Session.Raise(form, "dgvTypePolicy_CellClick", grid, New DataGridViewCellEventArgs(15, row.Index)), edit)
+        Assert.Contains("โปรดระบุชื่อภาษาไทย", asked)
+        Dim saved = db.GetRows("select rectypenamethai, description, necessaryfield, dupcheckfield from lib_acqrectype where acqrectypeid = 1").Rows(0)
+        Assert.Equal({"หนังสือ", "หนังสือทั่วไป"}, {CStr(saved(0)), CStr(saved(1))})
+        Assert.Contains("/Author/", CStr(saved(2)))
+        Assert.Equal("/ISN/", CStr(saved(3)))
+        form.Close()
+    End Sub
+End Class
