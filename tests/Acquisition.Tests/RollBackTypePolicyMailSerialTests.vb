@@ -127,4 +127,44 @@ Public Class RollBackTypePolicyMailSerialTests
         Assert.Equal("/ISN/", CStr(saved(3)))
         form.Close()
     End Sub
+
+    <Fact>
+    Public Sub A20_SuggesterToldOfHisTitlesStatusOnceHisAloneAreChosen()
+        ' Two titles suggested by 2001 and one by 2002, sent to acquisition from the suggestion screen.
+        For Each sg In {Tuple.Create(21, "การสอนรู้สารสนเทศ", 2001), Tuple.Create(22, "ห้องสมุดกับชุมชน", 2001), Tuple.Create(23, "Open Access Today", 2002)}
+            db.Execute("insert into lib_acqsuggestion (sgid, sgtitle, sgauthor, sgisbn, sgpublisher, sgyear, sgedition, sgquantity, sgprice, sgnetprice, sgreason, sgdate, sgtime, sgstatus, confirmflag, sgrepeatflag, suggestuserid, locationid, mattypeid, mediatype, langcode, prioid, upid, unit) values (:id, :title, 'ผู้แต่ง', '', 2, '2568', '1', 1, 200, 200, 'อ่านประกอบ', '25691208', '100000', 1, 1, 0, :userid, 1, 1, 0, 'tha', 3, 1, 'เล่ม')",
+                       New SQLParam(":id", CStr(sg.Item1)), New SQLParam(":title", sg.Item2), New SQLParam(":userid", CStr(sg.Item3)))
+        Next
+        Dim suggestions = Open("suggestion")
+        For Each r As DataGridViewRow In Field(Of DataGridView)(suggestions, "dgvSuggestion").Rows
+            r.Cells(0).Value = {"21", "22", "23"}.Contains(CStr(r.Cells("ColSGID").Value))
+        Next
+        Session.Answering("Yes", Sub() Session.Raise(suggestions, "BtnACQ_Click", Nothing, EventArgs.Empty))
+        suggestions.Close()
+        ' The notice screen, as the shell's shortcut bar opens it (its menu node is removed).
+        Dim form As Form = Nothing
+        Session.Answering("OK", Sub()
+                                    menu.CallShortcut("Acquisition.FrmMailToUser", New String() {})
+                                    form = BelsaVik.PublicVar.MainForm.ActiveMdiChild
+                                End Sub)
+        Dim page = Field(Of TabControl)(form, "TabControl1").TabPages(0).Controls(0)
+        Session.Raise(page, "btnSearch_Click", Nothing, EventArgs.Empty)
+        Dim grid = Field(Of DataGridView)(page, "dgvSuggestion")
+        Dim tick = Sub(titles As String())
+                       For Each r As DataGridViewRow In grid.Rows
+                           r.Cells(0).Value = titles.Any(Function(t) CStr(r.Cells("ColitemTitle").Value).StartsWith(t & " /"))
+                       Next
+                   End Sub
+        tick({"การสอนรู้สารสนเทศ", "Open Access Today"})
+        Dim asked = Run("OK", Sub() Session.Raise(page, "btnMail_Click", Nothing, EventArgs.Empty))
+        Assert.Equal({"ทรัพยากรที่เลือกต้องมีผู้แนะนำเป็นคนเดียวกัน"}, asked)
+        tick({"การสอนรู้สารสนเทศ", "ห้องสมุดกับชุมชน"})
+        Dim save = New Dictionary(Of String, Action(Of Form)) From {{"FrmCreateDocForUser", Sub(d) Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)}}
+        asked = Run("OK", Sub() Session.Raise(page, "btnMail_Click", Nothing, EventArgs.Empty), save)
+        Dim docid = Scalar("select max(docid) from lib_acqreportdoc where memberid = 2001")
+        Assert.True(Scalar("select count(*) from lib_acqreportdocitem where docid = :d", New SQLParam(":d", docid)) = "2", String.Join(" | ", asked))
+        Assert.Equal("แจ้งสถานะรายการเสนอแนะ", Scalar("select subject from lib_acqreportdoc where docid = :d", New SQLParam(":d", docid)))
+        Assert.Equal(2, Field(Of TabControl)(form, "TabControl1").SelectedIndex)
+        form.Close()
+    End Sub
 End Class
