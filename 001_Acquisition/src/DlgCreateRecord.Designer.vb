@@ -1181,7 +1181,9 @@ Partial Class DlgCreateRecord
         'DlgCreateRecord
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        ' Mono measures the default font smaller than the designer's 7x16 and shrank the form, but
+        ' not its table's fixed rows: quantity, prices and budget fell below the window.
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(536, 727)
         Me.MaximizeBox = False
         Me.MinimizeBox = False
