@@ -278,3 +278,8 @@ insert into lib_acqtransactiontype (tstypeid, tstypedetail, negflag, inserttype)
 -- The patron types that may suggest and register titles at the central library (the officer's own
 -- patron record is of type 1).
 insert into lib_acqpossuggest (positionid, locationid) values (1, 1);
+
+-- E-databases patrons suggested on the web (status 2), waiting in the selection screen's tab.
+insert into lib_acqedbsuggest (esgid, esgtitle, esgdescription, esgvdid, esglink, esgreason, esgstatus, suggestuserid, esgdate, esgrepeatflag)
+  values (1, 'ฐานข้อมูลวารสารวิทยาศาสตร์', 'บทความวารสารวิทยาศาสตร์ฉบับเต็ม', 4, 'http://127.0.0.1/science', 'ประกอบการค้นคว้าข้อมูล', 2, 2001, '25690110', 0),
+         (2, 'ฐานข้อมูลกฎหมายไทย', 'คำพิพากษาและกฎหมาย', 4, 'http://127.0.0.1/law', 'ประกอบการค้นคว้าข้อมูล', 2, 2002, '25690111', 0);

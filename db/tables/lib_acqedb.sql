@@ -9,7 +9,7 @@ CREATE TABLE lib_acqedb (
     edborapproveflag NUMBER,
     edborid NUMBER,
     edborigin VARCHAR2(255),
-    edbprice NUMBER,
+    edbprice NUMBER DEFAULT 0,
     edbpurchaseflag NUMBER,
     edbreason VARCHAR2(255),
     edbrepeatflag NUMBER,

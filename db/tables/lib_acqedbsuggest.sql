@@ -5,6 +5,8 @@ CREATE TABLE lib_acqedbsuggest (
     esgid NUMBER,
     esglink VARCHAR2(255),
     esgreason VARCHAR2(255),
+    esgrepeatflag NUMBER,
+    esgrepeatnote CLOB,
     esgstatus NUMBER,
     esgtitle VARCHAR2(255),
     esgvdid NUMBER,

@@ -1,0 +1,168 @@
+Imports BelsaVik.Database
+
+''' <summary>
+''' Jobs A13 (quotations), A29 (book fair) and A30 (e-databases), each reached as the program
+''' reaches it, on db/seed/acquisition.sql.
+''' </summary>
+Public Class QuotationBookFairEDBTests
+    Private ReadOnly db As New DbExecute
+    Private ReadOnly menu As Global.Acquisition.FrmMenu
+
+    Public Sub New()
+        Session.SignIn()
+        BelsaVik.PublicVar.MainForm.WindowState = FormWindowState.Normal
+        BelsaVik.PublicVar.MainForm.Bounds = New Drawing.Rectangle(0, 0, 1360, 760)
+        menu = New Global.Acquisition.FrmMenu
+    End Sub
+
+    Private Function Scalar(sql As String) As String
+        Return Convert.ToString(db.GetResult(sql))
+    End Function
+
+    ''' <summary>The screen's own field of that name, declared on its class or a base class.</summary>
+    Private Shared Function Field(Of T)(owner As Object, name As String) As T
+        Dim type = owner.GetType
+        Do While type IsNot Nothing
+            Dim f = type.GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.DeclaredOnly)
+            If f IsNot Nothing Then Return CType(f.GetValue(owner), T)
+            type = type.BaseType
+        Loop
+        Throw New MissingMemberException(owner.GetType.Name, name)
+    End Function
+
+    ''' <summary>
+    ''' Runs action, answering each message box with answer and handing each other dialog to
+    ''' handlers(its type name) (closed with OK when none is given); returns what was seen.
+    ''' </summary>
+    Private Shared Function Run(answer As String, action As Action, Optional handlers As Dictionary(Of String, Action(Of Form)) = Nothing) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim done As New HashSet(Of Form)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                   If f Is BelsaVik.PublicVar.MainForm OrElse Not f.Visible OrElse Not f.Modal OrElse done.Contains(f) Then Continue For
+                                   done.Add(f)
+                                   Dim dialog = f
+                                   If f.GetType.FullName.Contains("MessageBox") Then
+                                       Dim text = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                       seen.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
+                                       Dim buttons = f.Controls.OfType(Of Button).ToList
+                                       Dim b = If(buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = answer), buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = "OK"))
+                                       f.BeginInvoke(New Action(Sub() If b IsNot Nothing Then b.PerformClick() Else dialog.Close()))
+                                   Else
+                                       seen.Add(f.GetType.Name)
+                                       Dim handle As Action(Of Form) = Nothing
+                                       If handlers Is Nothing OrElse Not handlers.TryGetValue(f.GetType.Name, handle) Then handle = Sub(x) x.DialogResult = DialogResult.OK
+                                       ' A failing step closes its dialog, so the test fails instead of hanging.
+                                       f.BeginInvoke(New Action(Sub()
+                                                                    Try
+                                                                        handle(dialog)
+                                                                        ' A dialog its steps left open (a refused save) is closed.
+                                                                        If dialog.Visible AndAlso dialog.DialogResult = DialogResult.None Then dialog.Close()
+                                                                    Catch ex As Exception
+                                                                        seen.Add(ex.ToString)
+                                                                        dialog.Close()
+                                                                    End Try
+                                                                End Sub))
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Return seen
+    End Function
+
+    ''' <summary>Opens the node's screen as the menu does; fails on any message it shows.</summary>
+    Private Function Open(node As String) As Form
+        Dim form As Form = Nothing
+        Dim asked = Session.Answering("OK", Sub() form = Session.OpenFromMenu(menu, node))
+        Assert.True(asked.Count = 0, node & ": " & String.Join(" | ", asked))
+        Return form
+    End Function
+
+    ''' <summary>The page (user control) the tab control of the screen shows at index.</summary>
+    Private Shared Function Page(form As Form, tabs As String, index As Integer) As UserControl
+        Dim tc = Session.Find(Of TabControl)(form, tabs)
+        Dim asked = Session.Answering("OK", Sub() tc.SelectedIndex = index)
+        Assert.True(asked.Count = 0, String.Join(" | ", asked))
+        Return tc.TabPages(index).Controls.OfType(Of UserControl).Single
+    End Function
+
+    ''' <summary>Ticks the rows of a list page whose field holds one of the values; returns the list.</summary>
+    Private Shared Function Tick(page As UserControl, column As String, ParamArray values() As String) As DataGridView
+        Dim grid = Field(Of DataGridView)(page, "dgvList")
+        For Each r As DataGridViewRow In grid.Rows
+            If values.Contains(Convert.ToString(DirectCast(r.DataBoundItem, DataRowView)(column))) Then
+                r.Cells("ColCheck").Value = True
+                grid.CurrentCell = r.Cells("ColCheck")
+            End If
+        Next
+        Return grid
+    End Function
+
+    Private Shared Sub SetField(owner As Object, name As String, value As Object)
+        owner.GetType.GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(owner, value)
+    End Sub
+
+    ''' <summary>Clicks the page's tool-strip button of that text.</summary>
+    Private Shared Sub Click(page As UserControl, text As String)
+        Field(Of ToolStrip)(page, "tsTool").Items.Cast(Of ToolStripItem).Single(Function(i) i.Text = text).PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub A30_WebSuggestedEDatabasesGoThroughTrialApprovalToTheirTrial()
+        ' Selection screen, e-database tab: both web suggestions become suggested e-databases.
+        Dim selection = Open("selectacq")
+        Dim web = Page(selection, "TabControl1", 2)
+        Tick(web, "esgid", "1", "2")
+        Dim asked = Run("Yes", Sub() Click(web, "เสนอทดลองใช้"))
+        selection.Close()
+        Assert.True(Scalar("select count(*) from lib_acqedb where edbstatus = 200 and edborigin = 'WEB'") = "2", String.Join(" | ", asked))
+        ' Trial approval document for both.
+        Dim apv = Open("edb-apvtrial")
+        Dim suggested = Page(apv, "TabControl1", 0)
+        Tick(suggested, "edbtitle", "ฐานข้อมูลวารสารวิทยาศาสตร์", "ฐานข้อมูลกฎหมายไทย")
+        Dim doc = New Dictionary(Of String, Action(Of Form)) From {{"FrmAddTrialDocNo", Sub(d)
+                                                                                          Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                                                                          Session.Find(Of TextBox)(d, "txtNo").Text = "EDB-T001"
+                                                                                          Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                                                                          ' The approver, as Patron's member search hands him back: the officer.
+                                                                                          SetField(d, "sUserID", "1")
+                                                                                          Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                                                                      End Sub}}
+        asked = Run("OK", Sub() Click(suggested, "จัดทำใบขออนุมัติทดลองใช้"), doc)
+        Assert.True(asked.Take(3).SequenceEqual({"FrmAddTrialDocNo", "โปรดระบุเลขที่หนังสือ", "โปรดระบุผู้อนุมัติ"}), String.Join(" | ", asked))
+        Assert.True(Scalar("select count(*) from lib_acqedb where edbstatus = 201") = "2", String.Join(" | ", asked))
+        ' The approver approves the science database and rejects the law one, once without the
+        ' reason the rejection needs.
+        Dim waiting = Page(apv, "TabControl1", 1)
+        Dim decide = New Dictionary(Of String, Action(Of Form)) From {{"FrmEDBApprove", Sub(d)
+                                                                                          Dim g = Session.Find(Of DataGridView)(d, "dgvApprove")
+                                                                                          Dim law = g.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColTitle").Value) = "ฐานข้อมูลกฎหมายไทย")
+                                                                                          law.Cells("Colapprove").Value = False
+                                                                                          law.Cells("Colnotapprove").Value = True
+                                                                                          Session.Raise(d, "BtnSave_Click", Nothing, EventArgs.Empty)
+                                                                                          law.Cells("Colapvreason").Value = "ซ้ำกับฐานข้อมูลที่มีอยู่"
+                                                                                          Session.Raise(d, "BtnSave_Click", Nothing, EventArgs.Empty)
+                                                                                      End Sub}}
+        asked = Run("Yes", Sub() Click(waiting, "บันทึกผลการอนุมัติ"), decide)
+        Assert.True(asked.Contains("FrmEDBApprove") AndAlso asked.Any(Function(m) m.Contains("ต้องระบุเหตุผลการพิจารณากรณีไม่อนุมัติ")), String.Join(" | ", asked))
+        Assert.True(Scalar("select edbstatus from lib_acqedb where edbtitle = 'ฐานข้อมูลวารสารวิทยาศาสตร์'") = "202", String.Join(" | ", asked))
+        Assert.Equal("203", Scalar("select edbstatus from lib_acqedb where edbtitle = 'ฐานข้อมูลกฎหมายไทย'"))
+        ' The letter asking the vendor to open the trial, printed.
+        Dim vendor = Page(apv, "TabControl1", 3)
+        asked = Run("Yes", Sub() Click(vendor, "จัดทำหนังสือแจ้งผู้ขาย"), New Dictionary(Of String, Action(Of Form)) From {{"FrmContactVendorForTrial", Sub(d) Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)}})
+        Assert.True(Scalar("select edbstatus from lib_acqedb where edbtitle = 'ฐานข้อมูลวารสารวิทยาศาสตร์'") = "204", String.Join(" | ", asked))
+        apv.Close()
+        ' The trial screen lists the database on trial.
+        Dim trial = Open("edb-trial")
+        Dim grid = Field(Of DataGridView)(Page(trial, "TabControl1", 0), "dgvList")
+        Assert.Equal({"ฐานข้อมูลวารสารวิทยาศาสตร์"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("edbtitle").Value)).ToArray)
+        trial.Close()
+    End Sub
+End Class
