@@ -179,7 +179,7 @@ Public Class DlgAddCompliment
                 strSQL &= ",SGREPEATFLAG,SGREPEATNOTE,SGSTATUS,LANGCODE"
                 strSQL &= ",SUGGESTUSERID,MATTYPEID,LOCATIONID,UNIT,PRIOID,SGREASON,VDID,SGTYPE,RECPQTY)"
                 strSQL &= " VALUES("
-                strSQL &= " (select nvl(max(vdid),0)+1 from lib_acqvendor) "
+                strSQL &= " (select nvl(max(sgid),0)+1 from lib_acqcmpresource) "
                 strSQL &= ",:pTITLE"
                 cmd.Parameters.Add("pTITLE", _book.TITLE)
                 strSQL &= ",:pAUTHOR"

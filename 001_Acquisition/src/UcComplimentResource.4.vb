@@ -334,6 +334,9 @@ Partial Public Class UcComplimentResource
     End Sub
 
     Private Sub dgvSuggestion_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgvSuggestion.SelectionChanged
+        ' Mono raises a selection change while the list is cleared for a reload, with no current
+        ' row, and as it adds a row, before the row holds its values.
+        If dgvSuggestion.CurrentRow Is Nothing OrElse dgvSuggestion.CurrentRow.Cells("ColACQBIBID").Value Is Nothing Then Exit Sub
         ' ACQBIBID must be set before Load_Detail, because the detail is loaded for that key.
         ACQBIBID = dgvSuggestion.CurrentRow.Cells("ColACQBIBID").Value.ToString
         Load_Detail()

@@ -22,3 +22,12 @@ begin
   end if;
 end;
 /
+-- Gifts and thanks waiting for their request (lib_acqcmpresource): the screens that add them from
+-- a suggestion, an import or the gift dialog's media and serial pages give no sgid.
+create trigger lib_acqcmpresource_id before insert on lib_acqcmpresource for each row
+begin
+  if :new.sgid is null then
+    :new.sgid := (select nvl(max(sgid), 0) + 1 from lib_acqcmpresource);
+  end if;
+end;
+/

@@ -1,0 +1,147 @@
+Imports BelsaVik.Database
+
+''' <summary>
+''' A04 the acquisition worklist, A16 gifts received and A17 thank-you letters, each opened from
+''' its menu node as the shell's drop-down does.
+''' </summary>
+Public Class WorklistGiftsThanksTests
+    Private ReadOnly db As New DbExecute
+    Private ReadOnly menu As Global.Acquisition.FrmMenu
+
+    Public Sub New()
+        Session.SignIn()
+        menu = New Global.Acquisition.FrmMenu
+    End Sub
+
+    Private Function Scalar(sql As String, ParamArray params() As SQLParam) As String
+        Return db.GetResult(sql, params)
+    End Function
+
+    Private Function Open(node As String) As Form
+        Dim form As Form = Nothing
+        Dim asked = Session.Answering("OK", Sub() form = Session.OpenFromMenu(menu, node))
+        Assert.True(asked.Count = 0, node & ": " & String.Join(" | ", asked))
+        Return form
+    End Function
+
+    ''' <summary>The screen's own field of that name, declared on it or on a class it derives from.</summary>
+    Private Shared Function Field(Of T)(owner As Object, name As String) As T
+        Dim flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.DeclaredOnly
+        Dim type = owner.GetType
+        Do
+            Dim p = type.GetProperty(name, flags)
+            If p IsNot Nothing Then Return CType(p.GetValue(owner), T)
+            Dim f = type.GetField(name, flags)
+            If f IsNot Nothing Then Return CType(f.GetValue(owner), T)
+            type = type.BaseType
+        Loop While type IsNot Nothing
+        Throw New MissingMemberException(owner.GetType.Name, name)
+    End Function
+
+    ''' <summary>
+    ''' Runs action answering each message box with answer and handing each other dialog to
+    ''' handlers(its type name) (closed with OK when none is given); returns what was shown.
+    ''' </summary>
+    Private Shared Function Run(answer As String, action As Action, Optional handlers As Dictionary(Of String, Action(Of Form)) = Nothing) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim done As New HashSet(Of Form)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                   If Not f.Visible OrElse Not f.Modal OrElse done.Contains(f) Then Continue For
+                                   done.Add(f)
+                                   Dim dialog = f
+                                   If f.GetType.FullName.Contains("MessageBox") Then
+                                       Dim text = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                       seen.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
+                                       Dim buttons = f.Controls.OfType(Of Button).ToList
+                                       Dim b = If(buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = answer), buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = "OK"))
+                                       f.BeginInvoke(New Action(Sub() If b IsNot Nothing Then b.PerformClick() Else dialog.Close()))
+                                   Else
+                                       seen.Add(f.GetType.Name)
+                                       Dim handle As Action(Of Form) = Nothing
+                                       If handlers Is Nothing OrElse Not handlers.TryGetValue(f.GetType.Name, handle) Then handle = Sub(x) x.DialogResult = DialogResult.OK
+                                       f.BeginInvoke(New Action(Sub() handle(dialog)))
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Return seen
+    End Function
+
+    ''' <summary>Fills the worklist's record dialog with a book of that title and ISBN and saves it.</summary>
+    Private Shared Function NewRecord(title As String, isbn As String, quantity As String) As Action(Of Form)
+        Return Sub(d)
+                   Global.Acquisition.ComboValue.SelectValue(Session.Find(Of ComboBox)(d, "cbbType"), 1)
+                   Session.Find(Of TextBox)(d, "tbxname").Text = title
+                   Session.Find(Of TextBox)(d, "tbxauthor").Text = "สมชาย ใจดี"
+                   Session.Find(Of TextBox)(d, "tbxisn").Text = isbn
+                   Global.Acquisition.ComboValue.SelectValue(Session.Find(Of ComboBox)(d, "cbbPrio"), 3)
+                   Session.Find(Of TextBox)(d, "tbxnetprice").Text = "300"
+                   Session.Find(Of TextBox)(d, "tbxquantity").Text = quantity
+                   Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                   If d.Visible AndAlso quantity = "" Then
+                       Session.Find(Of TextBox)(d, "tbxquantity").Text = "2"
+                       Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                   End If
+                   If d.Visible Then d.Close()
+               End Sub
+    End Function
+
+    <Fact>
+    Public Sub A04_NewWorklistRecordsSavedAndTheSecondFlaggedAsARepeat()
+        Dim form = Open("FastACQDash")
+        Dim grid = Field(Of DataGridView)(form, "dgvProcurement")
+        Dim asked = Run("OK", Sub() Session.Raise(form, "tsNew_Click", Nothing, EventArgs.Empty),
+                        New Dictionary(Of String, Action(Of Form)) From {{"DlgCreateRecord", NewRecord("ลุ่มน้ำเจ้าพระยา", "9789740000011", "")}})
+        ' The quantity the record type requires is asked for first.
+        Assert.Equal({"DlgCreateRecord", "โปรดระบุจำนวนที่ต้องการ", "บันทึกข้อมูลเรียบร้อย"}, asked)
+        Assert.Equal("2", Scalar("select quantity from lib_acqrecord where title = 'ลุ่มน้ำเจ้าพระยา'"))
+        Assert.Equal("ลุ่มน้ำเจ้าพระยา", CStr(grid.Rows(0).Cells("ColTitle").Value))
+        ' The same ISBN again: the repeat dialog, answered Save, keeps the record flagged.
+        Dim repeat = New Dictionary(Of String, Action(Of Form)) From {
+            {"DlgCreateRecord", NewRecord("ลุ่มน้ำเจ้าพระยา ฉบับปรับปรุง", "9789740000011", "1")},
+            {"DlgMessageDup", Sub(d) d.DialogResult = DialogResult.Yes}}
+        asked = Run("OK", Sub() Session.Raise(form, "tsNew_Click", Nothing, EventArgs.Empty), repeat)
+        Assert.Equal({"DlgCreateRecord", "DlgMessageDup", "บันทึกข้อมูลเรียบร้อย"}, asked)
+        Assert.Equal("ลุ่มน้ำเจ้าพระยา ฉบับปรับปรุง", CStr(grid.Rows(0).Cells("ColTitle").Value))
+        Assert.Equal("1", CStr(grid.Rows(0).Cells("ColDuplicateFlagACQ").Value))
+        form.Close()
+    End Sub
+    ''' <summary>Fills the gift dialog's book with the title from donor 3; its first Save has no donor.</summary>
+    Private Shared Function NewGift(title As String) As Action(Of Form)
+        Return Sub(d)
+                   Dim book = Session.Find(Of Panel)(d, "pnlDetail").Controls(0)
+                   Session.Find(Of TextBox)(book, "txtBookTitle").Text = title
+                   Session.Find(Of TextBox)(book, "txtAuthor").Text = "สมศรี รักอ่าน"
+                   Session.Find(Of TextBox)(book, "txtQuantity").Text = "3"
+                   Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                   Global.Acquisition.ComboValue.SelectValue(Session.Find(Of ComboBox)(book, "cmbDoner"), 3)
+                   Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                   If d.Visible Then d.Close()
+               End Sub
+    End Function
+
+    <Fact>
+    Public Sub A16_GiftsFromADonorListedWaitingForTheirRequest()
+        Dim form = Open("Node41")
+        Dim list = Field(Of TabPage)(form, "TabPage5").Controls(0)
+        For Each title In {"นิทานพื้นบ้านอีสาน", "Thai Folk Tales"}
+            Dim asked = Run("Yes", Sub() Session.Raise(list, "tsbNew_Click", Nothing, EventArgs.Empty),
+                            New Dictionary(Of String, Action(Of Form)) From {{"DlgAddCompliment", NewGift(title)}})
+            ' The missing donor is asked for, then the repeat check runs before the gift is saved.
+            Assert.Equal({"DlgAddCompliment", "โปรดระบุแหล่งอภินันทนาการ", "ต้องการตรวจสอบซ้ำและบันทึกหรือไม่", "DlgMsgDuplicate", "บันทึกข้อมูลเรียบร้อยแล้ว"}, asked)
+        Next
+        Assert.Equal("2", Scalar("select count(distinct sgid) from lib_acqcmpresource where vdid = 3 and sgquantity = 3 and sgtype = 1"))
+        Dim titles = Field(Of DataGridView)(list, "dgvSuggestion").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("ColitemTitle").Value)).ToList
+        Assert.Contains("นิทานพื้นบ้านอีสาน / สมศรี รักอ่าน", titles)
+        Assert.Contains("Thai Folk Tales / สมศรี รักอ่าน", titles)
+        form.Close()
+    End Sub
+End Class
