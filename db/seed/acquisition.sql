@@ -111,7 +111,7 @@ insert into lib_acqrectype (acqrectypeid, rectypenamethai, rectypenameeng, descr
 -- Receipt: the default examination team (admin chairs it); claims after 30 days.
 insert into lib_acqexaminteam (excteamid, excteamdesc, defaultflag, useflag) values (1, 'คณะกรรมการตรวจรับพัสดุ', 1, 1);
 insert into lib_acqinteam (excteamid, officerid, position) values (1, 1, 'ประธานกรรมการ');
-insert into lib_acqclaimpolicy (claimid, claimperiod, claimtype) values (1, 30, 'book'), (2, 60, 'journal');
+insert into lib_acqclaimpolicy (claimid, claimperiod, claimtype) values (1, 30, 'book'), (2, 60, 'journal'), (3, 30, 'extend');
 insert into lib_acqcashpolicy (cashid, maxlimit, normallimit, useflag) values (1, 50000, 10000, 1);
 insert into lib_acqorderpolicy (ordpoid, maxapvlimit, maxordlimit, useflag) values (1, '500000', '100000', 1);
 insert into lib_acqmaxrepeat (repeatid, buyflag, maxamount) values (1, '1', 3);
@@ -230,6 +230,19 @@ insert into lib_acqdocumenttemplate (docid, docabb, docname, doctype, language, 
 insert into lib_acqdocumenttemplate (docid, docabb, docname, doctype, language, locationid, subject, "body", footer, patron, position, tel, fax) values
  (101, 'foruser-TH', 'แจ้งสถานะรายการเสนอแนะ', 1, 'TH', 1, 'แจ้งสถานะรายการเสนอแนะ', 'ห้องสมุดขอแจ้งสถานะรายการทรัพยากรที่ท่านเสนอแนะ ดังรายการที่แนบมานี้', 'ขอแสดงความนับถือ', 'ผู้อำนวยการห้องสมุด', 'ผู้อำนวยการห้องสมุด', '02-000-0000', '02-000-0001'),
  (201, 'foruser-EN', 'Status of your suggestions', 1, 'EN', 1, 'Status of your suggestions', 'The library lets you know the status of the titles you suggested, listed below.', 'Yours sincerely', 'Library Director', 'Library Director', '02-000-0000', '02-000-0001');
+
+-- A journal subscribed through acquisition: Journal of Library Science (the serial module's
+-- holding h00000001, its issues from April 2567 not received), straight from its publisher
+-- (vendor 2) on the central library's unit, its subscription ending at the close of 2569
+-- (within the 30 days renewal notice).
+insert into lib_acqbib (acqbibid, title, author, isbn, bibid, publisherid, vdid, patronid, prioid, mattypeid, mediatype, langcode, year, upid, repeatflag, reason) values
+ (900, 'Journal of Library Science', 'Library Science Society', '1234-5679', '7002', 2, 2, 1, 3, 2, 0, 'eng', '2567', 1, 0, 'วารสารวิชาการของสาขา');
+insert into lib_acqitem (acqitemid, acqbibid, acqtypeid, processid, itemstatus, srlstatus, vdid, upid, locationid, patronid, price, discount, netprice, unit, origin) values
+ (900, 900, 5, 902, 15, 2, 2, 1, 1, 1, 3000, 0, 3000, 1, 'SR');
+insert into lib_acqsrlregister (regid, acqbibid, acqitemid, freqid, startyear, numyear, startissue, fee, payamount, payfee, isfirstregis, locationid, vdid, officerid, lastupdate) values
+ (900, 900, 900, 'm', 2569, 1, 'v.14 no.1', '3000', 3000, '0', 1, 1, 2, 1, '25690105');
+insert into lib_acqsrlsubscription (scrpid, regid, memberno, invoiceno, dateentered, officerid, memberflag, vdid, enddate, locationid, isfirstregis) values
+ (900, 900, 'M2569-001', 'INV2569-001', '25690105', 1, 1, 2, '25691231', 1, 1);
 
 -- The screens the menu keeps hidden (quotations, cash purchases and the book fair sit under Node2,
 -- which FrmMenu always removes; suggestion history and notices to users are removed too): the

@@ -1,3 +1,4 @@
+-- regid is numbered by the database where an insert gives none (as the program inserts new rows).
 CREATE TABLE lib_acqsrlregister (
     acqbibid NUMBER,
     acqitemid NUMBER,
@@ -15,8 +16,9 @@ CREATE TABLE lib_acqsrlregister (
     paydetail CLOB,
     payfee VARCHAR2(255),
     paytypeid NUMBER,
-    regid NUMBER,
+    regid INT AUTO_INCREMENT,
     startissue VARCHAR2(255),
     startyear NUMBER,
-    vdid NUMBER
+    vdid NUMBER,
+    KEY (regid)
 );

@@ -1,3 +1,4 @@
+-- scrpid is numbered by the database where an insert gives none (as the program inserts new rows).
 CREATE TABLE lib_acqsrlsubscription (
     dateentered VARCHAR2(30),
     enddate VARCHAR2(30),
@@ -8,6 +9,7 @@ CREATE TABLE lib_acqsrlsubscription (
     memberno VARCHAR2(255),
     officerid NUMBER,
     regid NUMBER,
-    scrpid NUMBER,
-    vdid NUMBER
+    scrpid INT AUTO_INCREMENT,
+    vdid NUMBER,
+    KEY (scrpid)
 );

@@ -148,6 +148,8 @@ Public Class RollBackTypePolicyMailSerialTests
                                     form = BelsaVik.PublicVar.MainForm.ActiveMdiChild
                                 End Sub)
         Dim page = Field(Of TabControl)(form, "TabControl1").TabPages(0).Controls(0)
+        ' 100 titles a page, so the three are on the first.
+        CallByName(Field(Of Object)(page, "cmbListNum"), "SelectedIndex", CallType.Set, 3)
         Session.Raise(page, "btnSearch_Click", Nothing, EventArgs.Empty)
         Dim grid = Field(Of DataGridView)(page, "dgvSuggestion")
         Dim tick = Sub(titles As String())
@@ -165,6 +167,51 @@ Public Class RollBackTypePolicyMailSerialTests
         Assert.True(Scalar("select count(*) from lib_acqreportdocitem where docid = :d", New SQLParam(":d", docid)) = "2", String.Join(" | ", asked))
         Assert.Equal("แจ้งสถานะรายการเสนอแนะ", Scalar("select subject from lib_acqreportdoc where docid = :d", New SQLParam(":d", docid)))
         Assert.Equal(2, Field(Of TabControl)(form, "TabControl1").SelectedIndex)
+        form.Close()
+    End Sub
+
+    ''' <summary>The first control of type T on the screen, however deep.</summary>
+    Private Shared Function Inner(Of T As Control)(parent As Control) As T
+        For Each c As Control In parent.Controls
+            If TypeOf c Is T Then Return DirectCast(c, T)
+            Dim found = Inner(Of T)(c)
+            If found IsNot Nothing Then Return found
+        Next
+        Return Nothing
+    End Function
+
+    <Fact>
+    Public Sub A27_SubscriptionCancelledTodayOnceConfirmed()
+        Dim form = Open("srlCancel")
+        Dim tabs = Inner(Of TabControl)(form)
+        Dim page = tabs.TabPages(0).Controls(0)
+        Dim grid = Field(Of DataGridView)(page, "dgvList")
+        Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("title").Value) = "Journal of Library Science")
+        grid.CurrentCell = row.Cells("title")
+        Dim asked = Run("No", Sub() Session.Raise(page, "CancelMember", Nothing, EventArgs.Empty))
+        Assert.Equal(1, asked.Count)
+        Assert.Equal("1", Scalar("select memberflag from lib_acqsrlsubscription where scrpid = 900"))
+        Run("Yes", Sub() Session.Raise(page, "CancelMember", Nothing, EventArgs.Empty))
+        Assert.Equal("0|" & BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True), Scalar("select memberflag || '|' || enddate from lib_acqsrlsubscription where scrpid = 900"))
+        Assert.Equal(0, grid.Rows.Count)
+        tabs.SelectedIndex = 1
+        Dim cancelled = Field(Of DataGridView)(tabs.TabPages(1).Controls(0), "dgvList")
+        Assert.Contains("Journal of Library Science", cancelled.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("title").Value)))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub A28_OverdueIssuesOfTheSubscribedJournalClaimedFromItsVendor()
+        Dim form = Open("srlClaim")
+        Dim page = Inner(Of Global.Acquisition.UcClaim)(form)
+        Dim grid = Field(Of DataGridView)(page, "dgvList")
+        Assert.Equal(1, grid.Rows.Count)
+        grid.CurrentCell = grid.Rows(0).Cells("vdname")
+        ' The vendor's count is of the issues of holding h00000001 past their expected date and not in.
+        Assert.Equal(Scalar("select count(*) from lib_srlcheckin where holdingid = 'h00000001' and checkstatus not in ('29','46','47','48','49') and expectdate < :d", New SQLParam(":d", BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True))), CStr(grid.Rows(0).Cells("hcount").Value))
+        Assert.Equal({"Journal of Library Science"}, Field(Of DataGridView)(page, "dgvDetail").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("title").Value)))
+        Dim asked = Run("OK", Sub() Session.Raise(page, "PrintClaim", Nothing, EventArgs.Empty))
+        Assert.Equal("FrmShowDocument", asked(0))
         form.Close()
     End Sub
 End Class
