@@ -75,10 +75,10 @@ Public Class WorklistGiftsThanksTests
         Return seen
     End Function
 
-    ''' <summary>Fills the worklist's record dialog with a book of that title and ISBN and saves it.</summary>
+    ''' <summary>Fills the worklist's record dialog with a journal (record type 2) of that title and saves it.</summary>
     Private Shared Function NewRecord(title As String, isbn As String, quantity As String) As Action(Of Form)
         Return Sub(d)
-                   Global.Acquisition.ComboValue.SelectValue(Session.Find(Of ComboBox)(d, "cbbType"), 1)
+                   Global.Acquisition.ComboValue.SelectValue(Session.Find(Of ComboBox)(d, "cbbType"), 2)
                    Session.Find(Of TextBox)(d, "tbxname").Text = title
                    Session.Find(Of TextBox)(d, "tbxauthor").Text = "สมชาย ใจดี"
                    Session.Find(Of TextBox)(d, "tbxisn").Text = isbn
@@ -102,18 +102,20 @@ Public Class WorklistGiftsThanksTests
                         New Dictionary(Of String, Action(Of Form)) From {{"DlgCreateRecord", NewRecord("ลุ่มน้ำเจ้าพระยา", "9789740000011", "")}})
         ' The quantity the record type requires is asked for first.
         Assert.Equal({"DlgCreateRecord", "โปรดระบุจำนวนที่ต้องการ", "บันทึกข้อมูลเรียบร้อย"}, asked)
-        Assert.Equal("2", Scalar("select quantity from lib_acqrecord where title = 'ลุ่มน้ำเจ้าพระยา'"))
+        Assert.Equal("2", Scalar("select quantity from lib_acqrecord where isbnissn = '9789740000011'"))
         Assert.Equal("ลุ่มน้ำเจ้าพระยา", CStr(grid.Rows(0).Cells("ColTitle").Value))
-        ' The same ISBN again: the repeat dialog, answered Save, keeps the record flagged.
+        ' The same title again (its type's repeat key): the repeat dialog, answered Save, keeps the
+        ' record flagged.
         Dim repeat = New Dictionary(Of String, Action(Of Form)) From {
-            {"DlgCreateRecord", NewRecord("ลุ่มน้ำเจ้าพระยา ฉบับปรับปรุง", "9789740000011", "1")},
+            {"DlgCreateRecord", NewRecord("ลุ่มน้ำเจ้าพระยา", "9789740000028", "1")},
             {"DlgMessageDup", Sub(d) d.DialogResult = DialogResult.Yes}}
         asked = Run("OK", Sub() Session.Raise(form, "tsNew_Click", Nothing, EventArgs.Empty), repeat)
         Assert.Equal({"DlgCreateRecord", "DlgMessageDup", "บันทึกข้อมูลเรียบร้อย"}, asked)
-        Assert.Equal("ลุ่มน้ำเจ้าพระยา ฉบับปรับปรุง", CStr(grid.Rows(0).Cells("ColTitle").Value))
+        Assert.Equal("9789740000028", CStr(grid.Rows(0).Cells("ColISN").Value))
         Assert.Equal("1", CStr(grid.Rows(0).Cells("ColDuplicateFlagACQ").Value))
         form.Close()
     End Sub
+
     ''' <summary>Fills the gift dialog's book with the title from donor 3; its first Save has no donor.</summary>
     Private Shared Function NewGift(title As String) As Action(Of Form)
         Return Sub(d)
@@ -142,6 +144,34 @@ Public Class WorklistGiftsThanksTests
         Dim titles = Field(Of DataGridView)(list, "dgvSuggestion").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("ColitemTitle").Value)).ToList
         Assert.Contains("นิทานพื้นบ้านอีสาน / สมศรี รักอ่าน", titles)
         Assert.Contains("Thai Folk Tales / สมศรี รักอ่าน", titles)
+        form.Close()
+    End Sub
+    <Fact>
+    Public Sub A17_ThankYouLetterWrittenForTwoGiftsOfADonor()
+        Dim form = Open("Node42")
+        Dim list = Field(Of TabPage)(form, "TabPage5").Controls(0)
+        For Each title In {"ศิลปะล้านนา", "Lanna Art"}
+            Run("Yes", Sub() Session.Raise(list, "tsbNew_Click", Nothing, EventArgs.Empty),
+                New Dictionary(Of String, Action(Of Form)) From {{"DlgAddCompliment", NewGift(title)}})
+        Next
+        Dim grid = Field(Of DataGridView)(list, "dgvSuggestion")
+        For Each r As DataGridViewRow In grid.Rows
+            r.Cells(0).Value = {"ศิลปะล้านนา / สมศรี รักอ่าน", "Lanna Art / สมศรี รักอ่าน"}.Contains(CStr(r.Cells("ColitemTitle").Value))
+        Next
+        ' The letter's subject is asked for before it is saved and shown.
+        Dim letter = New Dictionary(Of String, Action(Of Form)) From {
+            {"FrmCreateThanksDoc", Sub(d)
+                                       Dim subject = Session.Find(Of TextBox)(d, "txtSubject")
+                                       subject.Text = ""
+                                       Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                       subject.Text = "ขอบคุณสำหรับหนังสือ"
+                                       Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                       If d.Visible Then d.Close()
+                                   End Sub}}
+        Dim asked = Run("Yes", Sub() Session.Raise(list, "btnCompliment_Click", Nothing, EventArgs.Empty), letter)
+        Assert.Equal({"FrmCreateThanksDoc", "โปรดระบุเรื่อง", "ยืนยันการบันทึกหนังสือขอบคุณ", "บันทึกข้อมูลเรียบร้อยแล้ว", "FrmShowDocument", "FrmPrintDialog"}, asked)
+        Dim thkid = Scalar("select max(thkid) from lib_acqthkdoc where vdid = 3 and thksubject = 'ขอบคุณสำหรับหนังสือ'")
+        Assert.Equal("2", Scalar("select count(*) from lib_acqthkitem where thkid = :t", New SQLParam(":t", thkid)))
         form.Close()
     End Sub
 End Class
