@@ -234,7 +234,8 @@ insert into lib_acqdocumenttemplate (docid, docabb, docname, doctype, language, 
 -- A journal subscribed through acquisition: Journal of Library Science (the serial module's
 -- holding h00000001, its issues from April 2567 not received), straight from its publisher
 -- (vendor 2) on the central library's unit, its subscription ending at the close of 2569
--- (within the 30 days renewal notice).
+-- (within the 30 days renewal notice), and the ways a subscription is paid.
+insert into lib_acqsrlpaytype (paytypeid, paytypeth, paytypeen) values (0, 'เงินสด', 'Cash'), (1, 'เช็ค', 'Cheque'), (2, 'โอนเงิน', 'Bank transfer');
 insert into lib_acqbib (acqbibid, title, author, isbn, bibid, publisherid, vdid, patronid, prioid, mattypeid, mediatype, langcode, year, upid, repeatflag, reason) values
  (900, 'Journal of Library Science', 'Library Science Society', '1234-5679', '7002', 2, 2, 1, 3, 2, 0, 'eng', '2567', 1, 0, 'วารสารวิชาการของสาขา');
 insert into lib_acqitem (acqitemid, acqbibid, acqtypeid, processid, itemstatus, srlstatus, vdid, upid, locationid, patronid, price, discount, netprice, unit, origin) values

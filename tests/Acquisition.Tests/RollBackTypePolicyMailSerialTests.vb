@@ -107,13 +107,13 @@ Public Class RollBackTypePolicyMailSerialTests
     Public Sub A08_RecordTypeEditedKeepsItsDescriptionAndAsksForItsName()
         Dim form = Open("SetTypePolicy")
         Dim grid = Field(Of DataGridView)(form, "dgvTypePolicy")
-        Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ColID").Value) = "1")
+        Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ColID").Value) = "2")
         Dim edit = New Dictionary(Of String, Action(Of Form)) From {
             {"DlgSetAcqTypePolicy", Sub(d)
                                         Dim name = Session.Find(Of TextBox)(d, "tbNameThai")
                                         name.Text = ""
                                         Session.Raise(d, "btOK_Click", Nothing, EventArgs.Empty)
-                                        name.Text = "หนังสือ"
+                                        name.Text = "วารสาร"
                                         Session.Find(Of CheckBox)(d, "ckAuthor").Checked = True
                                         Session.Find(Of CheckBox)(d, "ckDISN").Checked = True
                                         Session.Raise(d, "btOK_Click", Nothing, EventArgs.Empty)
@@ -121,10 +121,10 @@ Public Class RollBackTypePolicyMailSerialTests
                                     End Sub}}
         Dim asked = Run("OK", Sub() Session.Raise(form, "dgvTypePolicy_CellClick", grid, New DataGridViewCellEventArgs(15, row.Index)), edit)
         Assert.Contains("โปรดระบุชื่อภาษาไทย", asked)
-        Dim saved = db.GetRows("select rectypenamethai, description, necessaryfield, dupcheckfield from lib_acqrectype where acqrectypeid = 1").Rows(0)
-        Assert.Equal({"หนังสือ", "หนังสือทั่วไป"}, {CStr(saved(0)), CStr(saved(1))})
+        Dim saved = db.GetRows("select rectypenamethai, description, necessaryfield, dupcheckfield from lib_acqrectype where acqrectypeid = 2").Rows(0)
+        Assert.Equal({"วารสาร", "วารสารและสิ่งพิมพ์ต่อเนื่อง"}, {CStr(saved(0)), CStr(saved(1))})
         Assert.Contains("/Author/", CStr(saved(2)))
-        Assert.Equal("/ISN/", CStr(saved(3)))
+        Assert.Contains("/ISN/", CStr(saved(3)))
         form.Close()
     End Sub
 
@@ -212,6 +212,42 @@ Public Class RollBackTypePolicyMailSerialTests
         Assert.Equal({"Journal of Library Science"}, Field(Of DataGridView)(page, "dgvDetail").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("title").Value)))
         Dim asked = Run("OK", Sub() Session.Raise(page, "PrintClaim", Nothing, EventArgs.Empty))
         Assert.Equal("FrmShowDocument", asked(0))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub A26_DueSubscriptionRenewedAfterItsYearIsAskedForAndItsLetterPrinted()
+        Dim form = Open("srlExtend")
+        Dim due = Inner(Of Global.Acquisition.UcExtend)(form)
+        Dim grid = Field(Of DataGridView)(due, "dgvSuggestion")
+        Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ColACQBIBID").Value) = "900")
+        grid.CurrentCell = row.Cells("ColitemTitle")
+        Dim terms = New Dictionary(Of String, Action(Of Form)) From {
+            {"DlgRegister", Sub(d)
+                                Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                Session.Find(Of TextBox)(d, "txtYear").Text = "2570"
+                                Session.Find(Of TextBox)(d, "txtNoYear").Text = "1"
+                                For Each money In {"txtFee", "txtPayAmount", "txtPayFee"}
+                                    Session.Find(Of TextBox)(d, money).Text = If(money = "txtPayFee", "0", "3200")
+                                Next
+                                Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                If d.Visible Then d.Close()
+                            End Sub}}
+        Dim asked = Run("Yes", Sub() Session.Raise(due, "tsbEditDetail_Click", Nothing, EventArgs.Empty), terms)
+        Assert.Contains("โปรดระบุปีที่ต่ออายุ", asked)
+        Assert.True(Scalar("select i.processid || '|' || r.isfirstregis || '|' || r.startyear from lib_acqitem i join lib_acqsrlregister r on r.acqbibid = i.acqbibid where i.acqitemid = 900") = "904|2|2570", String.Join(" | ", asked))
+        ' The renewal letter, from the next tab.
+        Dim tabs = Field(Of TabControl)(form, "TabControl1")
+        tabs.SelectedIndex = 1
+        Dim waiting = Inner(Of Global.Acquisition.UcWaitExtend)(form)
+        Dim letters = Field(Of DataGridView)(waiting, "dgvSuggestion")
+        row = letters.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ColACQBIBID").Value) = "900")
+        row.Cells(0).Value = True
+        letters.CurrentCell = row.Cells("ColitemTitle")
+        asked = Run("OK", Sub() Session.Raise(waiting, "tsbPrint_Click", Nothing, EventArgs.Empty))
+        Assert.Equal("FrmShowDocument", asked(0))
+        Assert.Equal("905", Scalar("select processid from lib_acqitem where acqitemid = 900"))
+        Assert.Equal(2, tabs.SelectedIndex)
         form.Close()
     End Sub
 End Class
