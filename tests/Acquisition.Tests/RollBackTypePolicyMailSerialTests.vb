@@ -248,6 +248,16 @@ Public Class RollBackTypePolicyMailSerialTests
         Assert.Equal("FrmShowDocument", asked(0))
         Assert.Equal("905", Scalar("select processid from lib_acqitem where acqitemid = 900"))
         Assert.Equal(2, tabs.SelectedIndex)
+        ' The renewed membership, on the page the letter leads to.
+        Dim manage = Inner(Of Global.Acquisition.UcManageExtend)(form)
+        Dim renewals = Field(Of DataGridView)(manage, "dgvSuggestion")
+        renewals.CurrentCell = renewals.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ColACQBIBID").Value) = "900").Cells("ColitemTitle")
+        Field(Of TextBox)(manage, "txtMemberNo").Text = "M2570-001"
+        Field(Of TextBox)(manage, "txtInvoiceNo").Text = "INV2570-001"
+        Field(Of DateTimePicker)(manage, "dtpenddate").Value = New Date(2027, 12, 31)
+        asked = Run("Yes", Sub() Session.Raise(manage, "tsbSaveMember_Click", Nothing, EventArgs.Empty))
+        Assert.True(Scalar("select count(*) from lib_acqsrlsubscription where regid = 900 and isfirstregis = 2 and memberflag = 1 and memberno = 'M2570-001' and enddate = '25701231'") = "1", String.Join(" | ", asked))
+        Assert.Equal("902", Scalar("select processid from lib_acqitem where acqitemid = 900"))
         form.Close()
     End Sub
 End Class
