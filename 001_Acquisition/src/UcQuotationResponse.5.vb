@@ -282,4 +282,51 @@ Partial Public Class UcQuotationResponse
         End Try
     End Function
 
+    ''' <summary>
+    ''' The vendor's quotation as typed is complete and consistent (its number, dates, delivery days,
+    ''' prices and a quantity within the copies asked for); otherwise says what is wrong.
+    ''' </summary>
+    Private Function ResponseValid() As Boolean
+        Dim today As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True)
+        Dim msg As String = ""
+        If txtNetPrice.Text = "" Then txtNetPrice.Text = txtPrice.Text
+        If txtPrice.Text = "" Then txtPrice.Text = txtNetPrice.Text
+        If txtQuoNo.Text = "" Then
+            msg = "ระบุเลขที่ใบเสนอราคา"
+        ElseIf dtpQuoNo.Value.ToString("yyyyMMdd") > today Then
+            msg = "เลือกวันที่ของใบเสนอราคาไม่ถูกต้อง"
+        ElseIf Val(txtTransferTime.Text) = 0 Then
+            msg = "ระบุจำนวนวันที่ส่งสินค้าให้ถูกต้อง"
+        ElseIf dtpQuoEnd.Value.ToString("yyyyMMdd") <= today Then
+            msg = "เลือกวันที่สิ้นสุดการยืนราคาไม่ถูกต้อง"
+        ElseIf txtPrice.Text = "" Then
+            msg = "ระบุราคาเต็มหรือราคาสุทธิ"
+        ElseIf CDbl(txtPrice.Text) <= 0 OrElse CDbl(txtNetPrice.Text) <= 0 Then
+            msg = "ระบุราคามากกว่า 0"
+        ElseIf CDbl(txtPrice.Text) < CDbl(txtNetPrice.Text) Then
+            msg = "ราคาเต็มน้อยกว่าราคาสุทธิ"
+        ElseIf Not IsNumeric(txtQuantity.Text) OrElse Val(txtQuantity.Text) <= 0 OrElse Val(txtQuantity.Text) > Val(sumQTY) Then
+            msg = BelsaVik.MessageLanguage.getMessage(Me.GetType, "ระบุจำนวนไม่เกิน {0}", sumQTY)
+        End If
+        If msg = "" Then Return True
+        MessageBox.Show(BelsaVik.MessageLanguage.getMessage(Me.GetType, msg), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Return False
+    End Function
+
+    Private Sub btnSave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSave.Click
+        If _VDID = "" OrElse dgvQuotationResource.RowCount = 0 Then Exit Sub
+        If Not ResponseValid() Then Exit Sub
+        If MessageBox.Show(BelsaVik.MessageLanguage.getMessage(Me.GetType, "ต้องการบันทึกข้อมูลการเสนอราคาหรือไม่"), "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+            Save_Response()
+        End If
+    End Sub
+
+    Private Sub btnEdit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnEdit.Click
+        If _VDID = "" OrElse dgvQuotationResource.RowCount = 0 Then Exit Sub
+        If Not ResponseValid() Then Exit Sub
+        If MessageBox.Show(BelsaVik.MessageLanguage.getMessage(Me.GetType, "ต้องการแก้ไขข้อมูลการเสนอราคาหรือไม่"), "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+            Edit_Response()
+        End If
+    End Sub
+
 End Class

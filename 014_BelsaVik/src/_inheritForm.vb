@@ -119,7 +119,7 @@ Public Class _inheritForm
     ''' Mono's ShowDialog (every MessageBox) disables its owner through its Enabled property, and
     ''' Mono's OnEnabledChanged ends in Refresh, where the forms load their data; on Windows it only
     ''' repaints. Under Mono the form takes the same steps without the Refresh: repaint, the
-    ''' EnabledChanged event, its controls told.
+    ''' EnabledChanged event, its controls told (see NotifyEnabled).
     ''' </summary>
     Protected Overrides Sub OnEnabledChanged(e As EventArgs)
         If Not onMono Then
@@ -130,11 +130,36 @@ Public Class _inheritForm
         Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.Instance
         Dim handler = TryCast(Events(GetType(Control).GetField("EnabledChangedEvent", flags).GetValue(Nothing)), EventHandler)
         If handler IsNot Nothing Then handler(Me, e)
-        Dim notify = GetType(Control).GetMethod("OnParentEnabledChanged", flags)
         For Each c As Control In Controls
-            notify.Invoke(c, New Object() {e})
+            NotifyEnabled(c, e)
         Next
     End Sub
+
+    ''' <summary>
+    ''' Tells a control its form's Enabled changed, as Mono does, except that a user control whose
+    ''' Refresh loads data (and a container holding one) is only repainted and hears EnabledChanged:
+    ''' Mono's OnEnabledChanged would call that Refresh behind every message box.
+    ''' </summary>
+    Private Shared Sub NotifyEnabled(c As Control, e As EventArgs)
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.Instance
+        If Not LoadsOnRefresh(c) Then
+            GetType(Control).GetMethod("OnParentEnabledChanged", flags).Invoke(c, New Object() {e})
+            Return
+        End If
+        Dim events = CType(GetType(System.ComponentModel.Component).GetProperty("Events", flags).GetValue(c), System.ComponentModel.EventHandlerList)
+        Dim handler = TryCast(events(GetType(Control).GetField("EnabledChangedEvent", flags).GetValue(Nothing)), EventHandler)
+        If handler IsNot Nothing Then handler(c, e)
+        For Each child As Control In c.Controls
+            NotifyEnabled(child, e)
+        Next
+    End Sub
+
+    ''' <summary>A user control of the program's own with its own Refresh, or a container of one.</summary>
+    Private Shared Function LoadsOnRefresh(c As Control) As Boolean
+        If TypeOf c Is Form OrElse TypeOf c Is MdiClient Then Return False
+        If TypeOf c Is UserControl AndAlso c.GetType.GetMethod("Refresh", Type.EmptyTypes).DeclaringType.Assembly IsNot GetType(Control).Assembly Then Return True
+        Return c.Controls.Cast(Of Control).Any(AddressOf LoadsOnRefresh)
+    End Function
 
     Protected Overrides Sub OnTextChanged(e As EventArgs)
         lblTitle.Text = Text

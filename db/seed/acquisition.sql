@@ -297,3 +297,8 @@ insert into lib_acqpossuggest (positionid, locationid) values (1, 1);
 insert into lib_acqedbsuggest (esgid, esgtitle, esgdescription, esgvdid, esglink, esgreason, esgstatus, suggestuserid, esgdate, esgrepeatflag)
   values (1, 'ฐานข้อมูลวารสารวิทยาศาสตร์', 'บทความวารสารวิทยาศาสตร์ฉบับเต็ม', 4, 'http://127.0.0.1/science', 'ประกอบการค้นคว้าข้อมูล', 2, 2001, '25690110', 0),
          (2, 'ฐานข้อมูลกฎหมายไทย', 'คำพิพากษาและกฎหมาย', 4, 'http://127.0.0.1/law', 'ประกอบการค้นคว้าข้อมูล', 2, 2002, '25690111', 0);
+
+-- A confirmed suggestion of two copies, with no budget unit yet, bought by price agreement
+-- (quotations).
+insert into lib_acqsuggestion (sgid, sgtitle, sgauthor, sgisbn, sgpublisher, sgyear, sgedition, sgquantity, sgprice, sgnetprice, sgreason, sgdate, sgtime, sgstatus, confirmflag, sgrepeatflag, suggestuserid, locationid, mattypeid, mediatype, langcode, prioid, upid, unit) values
+ (41, 'สถิติสำหรับงานวิจัยสารสนเทศ', 'อรุณ แสงทอง', '9786160000413', 2, '2567', '1', 2, 1000, 1000, 'ใช้ประกอบการสอน', '25691208', '100000', 1, 1, 0, 2001, 1, 1, 0, 'tha', 3, null, 'เล่ม');

@@ -15,5 +15,6 @@ CREATE TABLE lib_acqquotation (
     qttel VARCHAR2(255),
     qttempid NUMBER,
     qunumber VARCHAR2(255),
-    sendmailflag NUMBER
+    sendmailflag NUMBER,
+    PRIMARY KEY (qtid)
 );

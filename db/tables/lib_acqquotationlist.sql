@@ -1,5 +1,6 @@
 CREATE TABLE lib_acqquotationlist (
     acqitemid NUMBER,
     qtflag NUMBER,
-    qtid NUMBER
+    qtid NUMBER,
+    PRIMARY KEY (qtid, acqitemid)
 );

@@ -90,7 +90,8 @@ Public Class QuotationBookFairEDBTests
         Dim tc = Session.Find(Of TabControl)(form, tabs)
         Dim asked = Session.Answering("OK", Sub() tc.SelectedIndex = index)
         Assert.True(asked.Count = 0, String.Join(" | ", asked))
-        Return tc.TabPages(index).Controls.OfType(Of UserControl).Single
+        ' The one on top, as the officer sees it (the request page also puts a response page there).
+        Return tc.TabPages(index).Controls.OfType(Of UserControl).First
     End Function
 
     ''' <summary>Ticks the rows of a list page whose field holds one of the values; returns the list.</summary>
@@ -164,5 +165,89 @@ Public Class QuotationBookFairEDBTests
         Dim grid = Field(Of DataGridView)(Page(trial, "TabControl1", 0), "dgvList")
         Assert.Equal({"ฐานข้อมูลวารสารวิทยาศาสตร์"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("edbtitle").Value)).ToArray)
         trial.Close()
+    End Sub
+
+    ''' <summary>Types a vendor's quotation into the response page and saves it; returns the messages.</summary>
+    Private Shared Function Respond(page As UserControl, quoNo As String, price As String, net As String) As List(Of String)
+        Session.Find(Of TextBox)(page, "txtQuoNo").Text = quoNo
+        Session.Find(Of DateTimePicker)(page, "dtpQuoNo").Value = Date.Today
+        Session.Find(Of DateTimePicker)(page, "dtpQuoEnd").Value = Date.Today.AddDays(30)
+        Session.Find(Of TextBox)(page, "txtTransferTime").Text = "7"
+        Session.Find(Of TextBox)(page, "txtPrice").Text = price
+        Session.Find(Of TextBox)(page, "txtNetPrice").Text = net
+        Return Run("Yes", Sub() Session.Raise(page, "btnSave_Click", Nothing, EventArgs.Empty))
+    End Function
+
+    <Fact>
+    Public Sub A13_TwoVendorsQuoteAndTheCheaperIsChosen()
+        ' The suggestion goes to acquisition and, from the selection screen, to price agreement.
+        Dim suggestion = Open("suggestion")
+        For Each r As DataGridViewRow In Session.Find(Of DataGridView)(suggestion, "dgvSuggestion").Rows
+            If CStr(r.Cells("ColSGID").Value) = "41" Then r.Cells(0).Value = True
+        Next
+        Session.Answering("Yes", Sub() Session.Raise(suggestion, "BtnACQ_Click", Nothing, EventArgs.Empty))
+        suggestion.Close()
+        Dim acqbibid = Scalar("select max(acqbibid) from lib_acqitem where origin = 'SG' and originid = 41")
+        Dim selection = Open("selectacq")
+        For Each r As DataGridViewRow In Session.Find(Of DataGridView)(selection, "dgvSuggestion").Rows
+            If CStr(r.Cells("ColACQBIBID").Value) = acqbibid Then r.Cells(0).Value = True
+        Next
+        Session.Answering("Yes", Sub() Session.Raise(selection, "btnQuotation_Click", Nothing, EventArgs.Empty))
+        selection.Close()
+        ' The dashboard's task of titles waiting for quotations opens the quotation screen.
+        Dim dash = Open("dashboard")
+        Dim task = Session.Find(Of DataGridView)(dash, "dgvDash").Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColID").Value) = "quotation")
+        Session.Answering("OK", Sub() Session.Raise(dash, "dgvDash_CellDoubleClick", Nothing, New DataGridViewCellEventArgs(0, task.Index)))
+        Dim form = BelsaVik.PublicVar.MainForm.ActiveMdiChild
+        Assert.IsType(Of Global.Acquisition.FrmQuotation)(form)
+        dash.Close()
+        ' The request goes to vendors 1 and 4.
+        Dim request = Page(form, "TabControl1", 0)
+        For Each r As DataGridViewRow In Session.Find(Of DataGridView)(request, "dgvSuggestion").Rows
+            If CStr(r.Cells("ColACQBIBID").Value) = acqbibid Then r.Cells(0).Value = True
+        Next
+        Dim vendors = New Dictionary(Of String, Action(Of Form)) From {{"FrmContactVendor", Sub(d)
+                                                                                             For Each r As DataGridViewRow In Session.Find(Of DataGridView)(d, "dgvVendor").Rows
+                                                                                                 If {"1", "4"}.Contains(CStr(r.Cells("ColVDID").Value)) Then r.Cells(0).Value = True
+                                                                                             Next
+                                                                                             Session.Find(Of DateTimePicker)(d, "dtpEnd").Value = Date.Today.AddDays(7)
+                                                                                             Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                                                                         End Sub}}
+        Dim asked = Run("Yes", Sub() Session.Raise(request, "btnCreateQuoDoc_Click", Nothing, EventArgs.Empty), vendors)
+        Dim qtid = Scalar("select max(l.qtid) from lib_acqquotationlist l join lib_acqitem i on l.acqitemid = i.acqitemid where i.acqbibid = " & acqbibid)
+        Assert.True(Scalar("select count(*) from lib_acqsendquo where qtid = " & qtid) = "2", String.Join(" | ", asked))
+        ' Responses: each vendor's quotation for both copies, once without its number.
+        Dim response = Page(form, "TabControl1", 1)
+        Dim docs = Session.Find(Of BelsaVik.TreeGridView)(response, "dgvQuotation")
+        ' The vendor's row under the document (the list is loaded again behind each message box).
+        Dim chooseVendor = Sub(vdid As String)
+                               Dim doc = docs.Rows.Cast(Of BelsaVik.TreeGridNode).Single(Function(n) n.Level = 1 AndAlso CStr(n.Cells("ColQTID").Value) = qtid)
+                               doc.Expand()
+                               docs.CurrentCell = docs.Rows.Cast(Of DataGridViewRow).Single(Function(n) CStr(n.Cells("ColQTID").Value) = qtid AndAlso CStr(n.Cells("ColVDID").Value) = vdid).Cells("ColKey")
+                           End Sub
+        For Each v In {New String() {"1", "Q-101", "1000", "950"}, New String() {"4", "Q-401", "1000", "900"}}
+            chooseVendor(v(0))
+            If v(0) = "1" Then
+                Assert.Equal({"ระบุเลขที่ใบเสนอราคา"}, Respond(response, "", v(2), v(3)))
+                chooseVendor(v(0))
+            End If
+            asked = Respond(response, v(1), v(2), v(3))
+            Assert.True(Scalar("select count(*) from lib_acqresponse where qtid = " & qtid & " and vdid = " & v(0)) = "2", v(0) & ": " & String.Join(" | ", asked) & " rows=" & Session.Find(Of DataGridView)(response, "dgvQuotationResource").RowCount)
+        Next
+        Assert.Equal("2", Scalar("select count(*) from lib_acqitem where processid = 404 and acqbibid = " & acqbibid))
+        ' Comparison: the cheaper vendor 4 gets both copies, which wait for their budget check (the
+        ' title has no budget unit yet).
+        Session.Answering("OK", Sub() Session.Find(Of TabControl)(form, "TabControl1").SelectedIndex = 2)
+        Dim compare = Page(form, "TabControl2", 1)
+        Dim titles = Session.Find(Of DataGridView)(compare, "dgvCompareResource")
+        Dim title = titles.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Colacqbibid").Value) = acqbibid)
+        titles.CurrentCell = title.Cells(1)
+        title.Cells("ColCheck").Value = True
+        asked = Run("Yes", Sub() Session.Raise(compare, "btnEnd_Click", Nothing, EventArgs.Empty))
+        Assert.True(Scalar("select count(*) from lib_acqitem where vdid = 4 and netprice = 900 and processid = 300 and acqbibid = " & acqbibid) = "2", String.Join(" | ", asked))
+        form.Close()
+        ' Set aside (not acquired): with a title waiting for its budget check the order screen opens
+        ' on that tab, where the other jobs' tests do not look.
+        db.Execute("update lib_acqitem set processid = 99 where acqbibid = " & acqbibid)
     End Sub
 End Class
