@@ -122,8 +122,8 @@ insert into lib_cataction (catactid, catactdesc) values
 insert into lib_initemplate (type, subtype, tagid, indicator1, indicator2, subfield, "require") values
  ('2', '201', '008', '', '', '##', '1'),
  ('2', '201', '853', '2', '0', '$81 $av. $bno. $u12 $vr $i(year) $j(month) $wm', '1');
-insert into lib_acqvendor (vdid, vdcode, vdnameth, vdnameeng, vdname, vdmail, vdcontactlang, vendorflag, status) values
- (5, 'V005', 'บริษัท วารสารไทย จำกัด', 'Thai Journals Co., Ltd.', 'บริษัท วารสารไทย จำกัด', 'orders@thaijournals.example', 'tha', 1, 1);
+insert into lib_acqvendor (vdid, vdcode, vdnameth, vdnameeng, vdmail, vdcontactlang, vendorflag, status) values
+ (5, 'V005', 'บริษัท วารสารไทย จำกัด', 'Thai Journals Co., Ltd.', 'orders@thaijournals.example', 'tha', 1, 1);
 -- Where a copy came from, as the serial item screen lists it.
 insert into lib_itemsource (itemsourceid, description) values (1, 'ซื้อ'), (2, 'บอกรับ'), (3, 'อภินันทนาการ'), (4, 'แลกเปลี่ยน');
 -- The claim letter of the central library in Thai and English, and the claims' sender address.

@@ -16,7 +16,6 @@ CREATE TABLE lib_acqvendor (
     vdid NUMBER,
     vdlicense VARCHAR2(255),
     vdmail VARCHAR2(255),
-    vdname VARCHAR2(255),
     vdnameeng VARCHAR2(255),
     vdnameth VARCHAR2(255),
     vdpassword VARCHAR2(255),
