@@ -2,9 +2,9 @@ Imports BelsaVik.Database
 
 ''' <summary>
 ''' The acquisition tasks waiting, with their counts: new suggestions, titles to select, titles
-''' waiting for a budget check or an approval document, quotations, cash purchases and ordered
-''' titles to receive. A double click opens the menu screen that handles the task; the shell's
-''' home page lists the same tasks (ItfDash).
+''' waiting for a budget check or an approval document, quotations, cash purchases, ordered
+''' titles to receive and book-fair titles to buy. A double click opens the menu screen that handles
+''' the task; the shell's home page lists the same tasks (ItfDash).
 ''' </summary>
 Public NotInheritable Class FrmDash
     Implements BelsaVik.ItfDash
@@ -49,7 +49,8 @@ Public NotInheritable Class FrmDash
         New String() {"waitorder", "รายการรอจัดทำหนังสือขออนุมัติ", "select count(distinct acqbibid) from lib_acqitem where processid = 301"},
         New String() {"quotation", "รายการรอขอใบเสนอราคา", "select count(distinct acqbibid) from lib_acqitem where processid = 4"},
         New String() {"cash", "รายการรอจัดซื้อด้วยเงินสด", "select count(distinct acqbibid) from lib_acqitem where processid = 7"},
-        New String() {"receipt", "รายการรอตรวจรับ", "select count(distinct acqbibid) from lib_acqitem where processid = 601"}}
+        New String() {"receipt", "รายการรอตรวจรับ", "select count(distinct acqbibid) from lib_acqitem where processid = 601"},
+        New String() {"bookfair", "รายการทรัพยากรรอจัดซื้อแบบ Book Fair", "select count(distinct acqbibid) from lib_acqitem where processid = 2 and isbookfair = 1"}}
 
     Private Sub loadDash()
         taskCount = 0
@@ -57,6 +58,8 @@ Public NotInheritable Class FrmDash
         Dim db As New DbExecute
         For i As Integer = 0 To tasks.Length - 1
             Dim t() As String = tasks(i)
+            ' The book fair is the menu's: only with UseBookFair on and the officer's ACQBOOKFAIR.
+            If t(0) = "bookfair" AndAlso Not (BelsaVik.Parameters.getParamBool("UseBookFair") AndAlso BelsaVik.Member.UserPrivilege.Permission("ACQBOOKFAIR")) Then Continue For
             Dim cnt As Integer = CInt(Val(db.ExecuteScalar(t(2))))
             If db.GetError <> "" Then
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", FormID, 1, i + 1) & vbNewLine & db.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)

@@ -250,4 +250,53 @@ Public Class QuotationBookFairEDBTests
         ' on that tab, where the other jobs' tests do not look.
         db.Execute("update lib_acqitem set processid = 99 where acqbibid = " & acqbibid)
     End Sub
+
+    <Fact>
+    Public Sub A29_BookFairTitleAddedAndBoughtFromItsShopCharged()
+        ' The selection screen's book-fair button: a title two copies of which shop 1 offers, saved
+        ' once without the budget it needs.
+        Dim selection = Open("selectacq")
+        Dim budget = New Dictionary(Of String, Action(Of Form)) From {{"DlgSelectBudget2", Sub(d)
+                                                                                          Dim g = Session.Find(Of DataGridView)(d, "tgvBudget")
+                                                                                          g.CurrentCell = g.Rows(0).Cells(0)
+                                                                                          Session.Raise(d, "btnOK_Click", Nothing, EventArgs.Empty)
+                                                                                      End Sub},
+                                                                  {"DlgAddBookFair", Sub(d)
+                                                                                         Session.Find(Of TextBox)(d, "txtBookTitle").Text = "ศิลปะการเล่าเรื่อง"
+                                                                                         Session.Find(Of TextBox)(d, "txtAuthor").Text = "มาลัย ชูพินิจ"
+                                                                                         Session.Find(Of TextBox)(d, "txtISBN").Text = "9786160000291"
+                                                                                         Session.Find(Of TextBox)(d, "txtPrice").Text = "300.00"
+                                                                                         Session.Find(Of TextBox)(d, "txtNetprice").Text = "270.00"
+                                                                                         Session.Find(Of TextBox)(d, "txtQuantity").Text = "2"
+                                                                                         Session.Find(Of TextBox)(d, "txtReason").Text = "งานสัปดาห์หนังสือ"
+                                                                                         Global.Acquisition.ComboValue.SelectValue(Session.Find(Of ComboBox)(d, "cmbBookShop"), 1)
+                                                                                         Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                                                                         Session.Raise(d, "btnSelectBudget_Click", Nothing, EventArgs.Empty)
+                                                                                         Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                                                                     End Sub}}
+        Dim asked = Run("Yes", Sub() Session.Raise(selection, "tsbBookFair_Click", Nothing, EventArgs.Empty), budget)
+        selection.Close()
+        Assert.True(asked.Contains("โปรดระบุงบประมาณ"), String.Join(" | ", asked))
+        Dim acqbibid = Scalar("select max(b.acqbibid) from lib_acqbib b join lib_acqitem i on i.acqbibid = b.acqbibid where b.title = 'ศิลปะการเล่าเรื่อง' and i.isbookfair = 1 and i.bookshop = 1")
+        Assert.True(acqbibid <> "", String.Join(" | ", asked))
+        ' The dashboard's book-fair task opens the book-fair screen; the title is bought from shop 1.
+        Dim dash = Open("dashboard")
+        Dim task = Session.Find(Of DataGridView)(dash, "dgvDash").Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColID").Value) = "bookfair")
+        Session.Answering("OK", Sub() Session.Raise(dash, "dgvDash_CellDoubleClick", Nothing, New DataGridViewCellEventArgs(0, task.Index)))
+        Dim form = BelsaVik.PublicVar.MainForm.ActiveMdiChild
+        dash.Close()
+        Assert.IsType(Of Global.Acquisition.FrmBookFair)(form)
+        Dim fair = Page(form, "TabControl1", 0)
+        Dim titles = Session.Find(Of DataGridView)(fair, "dgvSuggestion")
+        titles.CurrentCell = titles.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColACQBIBID").Value) = acqbibid).Cells("ColNo")
+        Dim shops = Session.Find(Of DataGridView)(fair, "dgvItem")
+        Dim shop = shops.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Colbs").Value) = "1")
+        shops.CurrentCell = shop.Cells("Colbookshop")
+        shop.Cells("ColCheck2").Value = True
+        Dim balance = CDec(Scalar("select balancetemp from lib_acqunitpolicy where upid = 1"))
+        asked = Run("Yes", Sub() Session.Raise(fair, "tsbBuy_Click", Nothing, EventArgs.Empty))
+        Assert.True(Scalar("select count(*) from lib_acqitem where processid = 331 and acqbibid = " & acqbibid) = "2", String.Join(" | ", asked))
+        Assert.Equal(balance - 2 * 270D, CDec(Scalar("select balancetemp from lib_acqunitpolicy where upid = 1")))
+        form.Close()
+    End Sub
 End Class
