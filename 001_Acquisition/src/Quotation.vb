@@ -541,7 +541,7 @@ Public Class Quotation
             If objdb.GetError = "" Then
                 If dt.Rows.Count = 0 Then
                     strSQL = "select b.acqbibid,"
-                    strSQL &= " count(i.acqitemid) as quantity,"
+                    strSQL &= " count(i.acqitemid) as qty,"
                     strSQL &= " b.title"
                     strSQL &= " ||' / '"
                     strSQL &= " || b.author as lists,"

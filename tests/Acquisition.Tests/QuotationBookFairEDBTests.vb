@@ -216,6 +216,10 @@ Public Class QuotationBookFairEDBTests
         Dim asked = Run("Yes", Sub() Session.Raise(request, "btnCreateQuoDoc_Click", Nothing, EventArgs.Empty), vendors)
         Dim qtid = Scalar("select max(l.qtid) from lib_acqquotationlist l join lib_acqitem i on l.acqitemid = i.acqitemid where i.acqbibid = " & acqbibid)
         Assert.True(Scalar("select count(*) from lib_acqsendquo where qtid = " & qtid) = "2", String.Join(" | ", asked))
+        ' The history lists the request once a vendor, its title still without offers.
+        Dim history = Page(form, "TabControl1", 3)
+        Assert.Equal(2, Field(Of DataGridView)(history, "dgvList").Rows.Cast(Of DataGridViewRow).Count(Function(r) CStr(DirectCast(r.DataBoundItem, DataRowView)("qtid")) = qtid))
+        Assert.Equal(1, Field(Of DataGridView)(history, "dgvDetail").RowCount)
         ' Responses: each vendor's quotation for both copies, once without its number.
         Dim response = Page(form, "TabControl1", 1)
         Dim docs = Session.Find(Of BelsaVik.TreeGridView)(response, "dgvQuotation")
