@@ -5,6 +5,7 @@ CREATE TABLE lib_acqedborder (
     edborid NUMBER,
     edbornumber VARCHAR2(255),
     edborprintflag NUMBER,
+    edborsendmailflag NUMBER,
     edborstatus NUMBER,
     edbortime VARCHAR2(30),
     officerid NUMBER

@@ -5,6 +5,7 @@ CREATE TABLE lib_acqedbrenewal (
     edbrnid NUMBER,
     edbrnnumber VARCHAR2(255),
     edbrnprintflag NUMBER,
+    edbrnsendmailflag NUMBER,
     edbrnstatus NUMBER,
     edbrntime VARCHAR2(30),
     edbrnvendorflag NUMBER,

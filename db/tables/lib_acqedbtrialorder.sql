@@ -7,6 +7,7 @@ CREATE TABLE lib_acqedbtrialorder (
     edbtrorderdate VARCHAR2(30),
     edbtrordertime VARCHAR2(30),
     edbtrprintflag NUMBER,
+    edbtrsendmailflag NUMBER,
     edbtrstatus NUMBER,
     edbtrvendorapvflag NUMBER,
     officerid NUMBER

@@ -116,7 +116,7 @@ Public Class QuotationBookFairEDBTests
     End Sub
 
     <Fact>
-    Public Sub A30_WebSuggestedEDatabasesGoThroughTrialApprovalToTheirTrial()
+    Public Sub A30_WebSuggestedEDatabaseTriedOrderedReceivedAndInUse()
         ' Selection screen, e-database tab: both web suggestions become suggested e-databases.
         Dim selection = Open("selectacq")
         Dim web = Page(selection, "TabControl1", 2)
@@ -165,6 +165,39 @@ Public Class QuotationBookFairEDBTests
         Dim grid = Field(Of DataGridView)(Page(trial, "TabControl1", 0), "dgvList")
         Assert.Equal({"ฐานข้อมูลวารสารวิทยาศาสตร์"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("edbtitle").Value)).ToArray)
         trial.Close()
+        ' After the trial: its order approval document on a budget, approved, ordered.
+        Dim order = Open("edb-order")
+        Dim waitOrder = Page(order, "TabControl1", 0)
+        Tick(waitOrder, "edbtitle", "ฐานข้อมูลวารสารวิทยาศาสตร์")
+        Dim orderDoc = New Dictionary(Of String, Action(Of Form)) From {
+            {"FrmCreateEDBApvDoc", Sub(d)
+                                       Session.Find(Of TextBox)(d, "txtNo").Text = "EDB-O001"
+                                       Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                       Session.Raise(d, "btnSelectBudget_Click", Nothing, EventArgs.Empty)
+                                       Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                   End Sub},
+            {"DlgSelectBudget2", Sub(d)
+                                     Dim g = Session.Find(Of DataGridView)(d, "tgvBudget")
+                                     g.CurrentCell = g.Rows(0).Cells(0)
+                                     Session.Raise(d, "btnOK_Click", Nothing, EventArgs.Empty)
+                                 End Sub}}
+        asked = Run("OK", Sub() Click(waitOrder, "จัดทำใบขออนุมัติสั่งซื้อ"), orderDoc)
+        Assert.True(asked.Contains("โปรดระบุงบประมาณ") AndAlso Scalar("select edbstatus from lib_acqedb where edbtitle = 'ฐานข้อมูลวารสารวิทยาศาสตร์'") = "211", String.Join(" | ", asked))
+        asked = Run("Yes", Sub() Click(Page(order, "TabControl1", 1), "บันทึกผลการอนุมัติ"), New Dictionary(Of String, Action(Of Form)) From {{"FrmEDBApprove", Sub(d) Session.Raise(d, "BtnSave_Click", Nothing, EventArgs.Empty)}})
+        Assert.True(Scalar("select edbstatus from lib_acqedb where edbtitle = 'ฐานข้อมูลวารสารวิทยาศาสตร์'") = "212", String.Join(" | ", asked))
+        asked = Run("Yes", Sub() Click(Page(order, "TabControl1", 2), "พิมพ์ใบสั่งซื้อ"))
+        Assert.True(Scalar("select edbstatus from lib_acqedb where edbtitle = 'ฐานข้อมูลวารสารวิทยาศาสตร์'") = "214", String.Join(" | ", asked))
+        order.Close()
+        ' Received, then in use on the renewal screen.
+        Dim receipt = Open("edb-receipt")
+        Dim toReceive = Page(receipt, "TabControl1", 0)
+        Tick(toReceive, "edbtitle", "ฐานข้อมูลวารสารวิทยาศาสตร์")
+        asked = Run("Yes", Sub() Click(toReceive, "ตรวจรับ"))
+        Assert.True(Scalar("select count(*) from lib_acqedb e join lib_acqedbexamine x on x.edbid = e.edbid where e.edbstatus = 215 and e.edbtitle = 'ฐานข้อมูลวารสารวิทยาศาสตร์'") = "1", String.Join(" | ", asked))
+        receipt.Close()
+        Dim renew = Open("edb-renew")
+        Assert.Equal(1, Field(Of DataGridView)(Page(renew, "TabControl1", 0), "dgvList").RowCount)
+        renew.Close()
     End Sub
 
     ''' <summary>Types a vendor's quotation into the response page and saves it; returns the messages.</summary>
