@@ -60,6 +60,8 @@ Partial Public Class UcManageExtend
     End Sub
 
     Private Function CurrentSerial() As DataRow
+        ' The grid's current row (the first is current once the list is shown, before any click).
+        If dgvSuggestion.CurrentRow IsNot Nothing Then ACQBIBID = CStr(dgvSuggestion.CurrentRow.Cells("ColACQBIBID").Value)
         If SGDT Is Nothing OrElse ACQBIBID = "" Then Return Nothing
         Return SGDT.Select("acqbibid = " & ACQBIBID).FirstOrDefault
     End Function

@@ -4,7 +4,7 @@ CREATE TABLE lib_acqsrlregister (
     acqitemid NUMBER,
     acqmethod VARCHAR2(255),
     fee VARCHAR2(255),
-    freqid NUMBER,
+    freqid VARCHAR2(10),
     isfirstregis NUMBER,
     lastupdate VARCHAR2(30),
     locationid NUMBER,

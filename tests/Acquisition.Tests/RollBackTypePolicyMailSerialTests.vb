@@ -105,15 +105,17 @@ Public Class RollBackTypePolicyMailSerialTests
 
     <Fact>
     Public Sub A08_RecordTypeEditedKeepsItsDescriptionAndAsksForItsName()
+        ' A type of its own, so the worklist's types stay as seeded.
+        db.Execute("insert into lib_acqrectype (acqrectypeid, rectypenamethai, rectypenameeng, description, necessaryfield, dupcheckfield, precatflag, continueflag, slashbudgetflag) values (9, 'โสตทัศนวัสดุ', 'Audiovisual', 'ซีดีและดีวีดี', '/Title/', '', 0, 0, 0)")
         Dim form = Open("SetTypePolicy")
         Dim grid = Field(Of DataGridView)(form, "dgvTypePolicy")
-        Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ColID").Value) = "2")
+        Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ColID").Value) = "9")
         Dim edit = New Dictionary(Of String, Action(Of Form)) From {
             {"DlgSetAcqTypePolicy", Sub(d)
                                         Dim name = Session.Find(Of TextBox)(d, "tbNameThai")
                                         name.Text = ""
                                         Session.Raise(d, "btOK_Click", Nothing, EventArgs.Empty)
-                                        name.Text = "วารสาร"
+                                        name.Text = "โสตทัศนวัสดุ"
                                         Session.Find(Of CheckBox)(d, "ckAuthor").Checked = True
                                         Session.Find(Of CheckBox)(d, "ckDISN").Checked = True
                                         Session.Raise(d, "btOK_Click", Nothing, EventArgs.Empty)
@@ -121,10 +123,10 @@ Public Class RollBackTypePolicyMailSerialTests
                                     End Sub}}
         Dim asked = Run("OK", Sub() Session.Raise(form, "dgvTypePolicy_CellClick", grid, New DataGridViewCellEventArgs(15, row.Index)), edit)
         Assert.Contains("โปรดระบุชื่อภาษาไทย", asked)
-        Dim saved = db.GetRows("select rectypenamethai, description, necessaryfield, dupcheckfield from lib_acqrectype where acqrectypeid = 2").Rows(0)
-        Assert.Equal({"วารสาร", "วารสารและสิ่งพิมพ์ต่อเนื่อง"}, {CStr(saved(0)), CStr(saved(1))})
+        Dim saved = db.GetRows("select rectypenamethai, description, necessaryfield, dupcheckfield from lib_acqrectype where acqrectypeid = 9").Rows(0)
+        Assert.Equal({"โสตทัศนวัสดุ", "ซีดีและดีวีดี"}, {CStr(saved(0)), CStr(saved(1))})
         Assert.Contains("/Author/", CStr(saved(2)))
-        Assert.Contains("/ISN/", CStr(saved(3)))
+        Assert.Equal("/ISN/", CStr(saved(3)))
         form.Close()
     End Sub
 
