@@ -150,6 +150,9 @@ Public Class UcOrderBookFair
                     strSQL = "update lib_acqitem set"
                     strSQL &= " PROCESSID=332"
                     strSQL &= ",itemstatus=13"
+                    ' The copies are ordered from the shop: the order document reads the vendor of an ordered
+                    ' copy from vdid.
+                    strSQL &= ",vdid=" & _BOOKSHOP
                     strSQL &= " where acqitemid in (" & ItemIDList & ")"
                     Comm.CommandText = strSQL
                     Comm.ExecuteNonQuery()

@@ -334,6 +334,13 @@ Public Class QuotationBookFairEDBTests
         asked = Run("Yes", Sub() Session.Raise(fair, "tsbBuy_Click", Nothing, EventArgs.Empty))
         Assert.True(Scalar("select count(*) from lib_acqitem where processid = 331 and acqbibid = " & acqbibid) = "2", String.Join(" | ", asked))
         Assert.Equal(balance - 2 * 270D, CDec(Scalar("select balancetemp from lib_acqunitpolicy where upid = 1")))
+        ' The order tab: the shop's bought copies go on one printed order, waiting for receipt.
+        Session.Answering("OK", Sub() Session.Find(Of TabControl)(form, "TabControl1").SelectedIndex = 1)
+        Dim orders = Session.Find(Of TabPage)(form, "TabPage4").Controls.OfType(Of UserControl).First
+        Dim po = Session.Find(Of DataGridView)(orders, "dgvPO")
+        po.CurrentCell = po.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Colbookshopid").Value) = "1").Cells("Colbookshopid")
+        asked = Run("Yes", Sub() Session.Raise(orders, "btnCreatePO_Click", Nothing, EventArgs.Empty))
+        Assert.True(Scalar("select count(*) from lib_acqitem i join lib_acqorderitem o on o.acqitemid = i.acqitemid where i.processid = 601 and i.acqbibid = " & acqbibid) = "2", String.Join(" | ", asked))
         form.Close()
     End Sub
 End Class
