@@ -137,7 +137,8 @@ End Class
 
 ''' <summary>
 ''' Serial claims: agents whose serials have issues past their expected date (lib_srlcheckin), with
-''' the missing issues; Claim prints the claim letter to the chosen agent.
+''' the count of those issues and the serials they are of; Claim prints the claim letter to the
+''' chosen agent.
 ''' </summary>
 Public Class UcClaim
     Inherits AcqPage
@@ -146,7 +147,7 @@ Public Class UcClaim
     Public Sub New()
         MyBase.New("วารสารที่เกินกำหนดรับ")
         Columns(dgvList, "vdname|Agent", "hcount|Overdue issues")
-        Columns(dgvDetail, "title|Title", "isbn|ISSN", "tagline|Issue", "expectdate|Expected")
+        Columns(dgvDetail, "title|Title", "isbn|ISSN")
         AddButton("จัดทำใบทวงถาม", My.Resources.Send_Mail24x24, AddressOf PrintClaim)
         Refresh()
     End Sub
