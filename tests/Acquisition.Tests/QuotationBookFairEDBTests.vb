@@ -341,6 +341,13 @@ Public Class QuotationBookFairEDBTests
         po.CurrentCell = po.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Colbookshopid").Value) = "1").Cells("Colbookshopid")
         asked = Run("Yes", Sub() Session.Raise(orders, "btnCreatePO_Click", Nothing, EventArgs.Empty))
         Assert.True(Scalar("select count(*) from lib_acqitem i join lib_acqorderitem o on o.acqitemid = i.acqitemid where i.processid = 601 and i.acqbibid = " & acqbibid) = "2", String.Join(" | ", asked))
+        ' The receipt tab: the order's copies received.
+        Session.Answering("OK", Sub() Session.Find(Of TabControl)(form, "TabControl1").SelectedIndex = 2)
+        Dim receipt = Session.Find(Of TabPage)(form, "TabPage7").Controls.OfType(Of UserControl).First
+        Dim waiting = Field(Of DataGridView)(receipt, "dgvList")
+        waiting.CurrentCell = waiting.Rows(0).Cells("ordernumber")
+        asked = Run("Yes", Sub() Click(receipt, "ตรวจรับ"))
+        Assert.True(Scalar("select count(*) from lib_acqitem i join lib_acqexamine e on e.acqitemid = i.acqitemid where i.processid = 603 and i.acqbibid = " & acqbibid) = "2", String.Join(" | ", asked))
         form.Close()
     End Sub
 End Class
