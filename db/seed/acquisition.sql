@@ -56,15 +56,17 @@ insert into lib_acqprocessstatus (pcsid, pcsdetailthai, pcsdetaileng, sendmailfl
  (202, 'อนุมัติทดลองใช้', 'Trial approved', 0),
  (203, 'ไม่อนุมัติทดลองใช้', 'Trial not approved', 0),
  (204, 'ขอทดลองใช้จากผู้ขายแล้ว', 'Trial requested from the vendor', 0),
- (211, 'ทดลองใช้', 'On trial', 0),
- (212, 'ประเมินผลการทดลองใช้แล้ว', 'Trial assessed', 0),
- (213, 'รอคัดเลือก', 'Waiting for selection', 0),
- (214, 'คัดเลือกแล้ว', 'Selected', 0),
- (221, 'รออนุมัติสั่งซื้อ', 'Waiting for order approval', 0),
- (222, 'สั่งซื้อแล้ว', 'Ordered', 0),
- (223, 'ตรวจรับแล้ว', 'Received', 0),
- (224, 'ใช้งาน', 'In use', 0),
- (225, 'ยกเลิกการบอกรับ', 'Cancelled', 0);
+ (211, 'รออนุมัติสั่งซื้อ', 'Waiting for order approval', 0),
+ (212, 'อนุมัติสั่งซื้อ', 'Order approved', 0),
+ (213, 'ไม่อนุมัติสั่งซื้อ', 'Order not approved', 0),
+ (214, 'สั่งซื้อแล้ว รอตรวจรับ', 'Ordered, waiting for receipt', 0),
+ (215, 'ตรวจรับแล้ว ใช้งาน', 'Received, in use', 0),
+ (220, 'รออนุมัติต่ออายุ', 'Waiting for renewal approval', 0),
+ (221, 'อนุมัติต่ออายุ', 'Renewal approved', 0),
+ (222, 'ไม่อนุมัติต่ออายุ', 'Renewal not approved', 0),
+ (223, 'แจ้งผู้ขายแล้ว', 'Vendor told', 0),
+ (224, 'สั่งซื้อต่ออายุแล้ว', 'Renewal ordered', 0),
+ (225, 'ต่ออายุแล้ว ใช้งาน', 'Renewed, in use', 0);
 
 insert into lib_acqtype (acqtypeid, acqtypedesc, acqtypeeng) values (1, 'ขออภินันทนาการ', 'Gift'), (2, 'ขอใบเสนอราคา', 'Quotation'), (3, 'จัดซื้อด้วยเงินสด', 'Cash purchase'), (4, 'สั่งซื้อ', 'Purchase order');
 insert into lib_acqprio (prioid, prioname, prionameeng, weight, priodescript) values (1, 'ด่วนมาก', 'Most urgent', 3, 'ต้องการใช้ทันที'), (2, 'ด่วน', 'Urgent', 2, 'ต้องการใช้ภายในภาคการศึกษานี้'), (3, 'ปกติ', 'Normal', 1, 'ไม่เร่งด่วน');

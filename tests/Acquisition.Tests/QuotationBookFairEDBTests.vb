@@ -195,8 +195,26 @@ Public Class QuotationBookFairEDBTests
         asked = Run("Yes", Sub() Click(toReceive, "ตรวจรับ"))
         Assert.True(Scalar("select count(*) from lib_acqedb e join lib_acqedbexamine x on x.edbid = e.edbid where e.edbstatus = 215 and e.edbtitle = 'ฐานข้อมูลวารสารวิทยาศาสตร์'") = "1", String.Join(" | ", asked))
         receipt.Close()
+        ' Its renewal: approval document on a budget, approved, the vendor told, ordered, received.
         Dim renew = Open("edb-renew")
-        Assert.Equal(1, Field(Of DataGridView)(Page(renew, "TabControl1", 0), "dgvList").RowCount)
+        Dim inUse = Page(renew, "TabControl1", 0)
+        Tick(inUse, "edbtitle", "ฐานข้อมูลวารสารวิทยาศาสตร์")
+        Dim renewal = New Dictionary(Of String, Action(Of Form)) From {
+            {"FrmAddRenewalDocNo", Sub(d)
+                                       Session.Find(Of TextBox)(d, "txtNo").Text = "EDB-R001"
+                                       Session.Raise(d, "btnSelectUser_Click", Nothing, EventArgs.Empty)
+                                       Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                   End Sub},
+            {"DlgSelectBudget2", orderDoc("DlgSelectBudget2")}}
+        asked = Run("OK", Sub() Click(inUse, "จัดทำใบขออนุมัติต่ออายุ"), renewal)
+        Dim renewed = "select edbstatus from lib_acqedb where edbtitle = 'ฐานข้อมูลวารสารวิทยาศาสตร์' and edbrnid is not null"
+        Assert.True(Scalar(renewed) = "220", String.Join(" | ", asked))
+        asked = Run("Yes", Sub() Click(Page(renew, "TabControl1", 1), "บันทึกผลการอนุมัติ"), New Dictionary(Of String, Action(Of Form)) From {{"FrmEDBApprove", Sub(d) Session.Raise(d, "BtnSave_Click", Nothing, EventArgs.Empty)}})
+        Assert.True(Scalar(renewed) = "221", String.Join(" | ", asked))
+        Dim letters = Page(renew, "TabControl1", 3)
+        asked = Run("Yes", Sub() Click(letters, "จัดทำหนังสือแจ้งผู้ขาย"), New Dictionary(Of String, Action(Of Form)) From {{"FrmContactVendorForTrial", Sub(d) Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)}})
+        asked.AddRange(Run("Yes", Sub() Click(letters, "ยืนยันการสั่งซื้อ")))
+        Assert.True(Scalar(renewed) = "224", String.Join(" | ", asked))
         renew.Close()
     End Sub
 
