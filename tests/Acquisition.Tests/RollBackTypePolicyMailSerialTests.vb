@@ -262,4 +262,23 @@ Public Class RollBackTypePolicyMailSerialTests
         Assert.Equal("902", Scalar("select processid from lib_acqitem where acqitemid = 900"))
         form.Close()
     End Sub
+
+    <Fact>
+    Public Sub A06_OnlyTheLatestEditIsRolledBack()
+        db.Execute("insert into lib_acqrecord (acqreccode, acqrecstatusid, acqrectypeid, title, budgetid, unitid, completeflag, coverprice, netprice, quantity, langcode, createdate, createtime, createofficer, locationid, prioid, processid) values ('R-ORDER', 1, 1, 'ลำดับการแก้ไข', 1, 1, '1', 100, 100, 1, 'tha', '25691201', '0900', '1', 1, 3, 1)")
+        Dim id = Scalar("select max(acqrecid) from lib_acqrecord")
+        Dim rec As New Global.Acquisition.ACQ_RECORD
+        Dim today = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True)
+        Dim first = rec.GetEditIDMax
+        rec.UpdateGroblesACQ(id, "eng", False, first, today, "1000", BelsaVik.Member.Users.UserID, "GroLanguage", "")
+        rec.UpdateGroblesACQ(id, "jpn", False, rec.GetEditIDMax, today, "1001", BelsaVik.Member.Users.UserID, "GroLanguage", "")
+        Dim form = Open("ACQRollBack")
+        Dim history = Field(Of DataGridView)(form, "dgvHistory")
+        Dim older = history.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ColEditID").Value) = first)
+        Session.Raise(form, "dgvHistory_CellMouseUp", history, New DataGridViewCellMouseEventArgs(0, older.Index, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+        Dim asked = Run("Yes", Sub() Session.Raise(form, "btRollback_Click", Nothing, EventArgs.Empty))
+        Assert.Equal({"Record you select not last Transection"}, asked)
+        Assert.Equal("jpn", Scalar("select langcode from lib_acqrecord where acqrecid = :id", New SQLParam(":id", id)))
+        form.Close()
+    End Sub
 End Class
