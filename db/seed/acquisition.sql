@@ -107,8 +107,8 @@ insert into lib_acqrecprio (prioid, priority) values (1, 'ด่วนมาก'
 insert into lib_acqrecsource (acqrecsourceid, acqrecsource) values (1, 'ผู้ใช้เสนอแนะ'), (2, 'บรรณารักษ์คัดเลือก'), (3, 'อภินันทนาการ');
 insert into lib_acqrecprocess (processid, processname, activestatus, orderid) values (1, 'รอสั่งซื้อ', 1, 1), (2, 'สั่งซื้อแล้ว', 1, 2), (3, 'ได้รับแล้ว', 1, 3), (4, 'ลงรายการแล้ว', 1, 4), (5, 'ยกเลิก', 0, 5);
 insert into lib_acqrectype (acqrectypeid, rectypenamethai, rectypenameeng, description, presetleader, preset008, dupcheckfield, necessaryfield, precatflag, continueflag, slashbudgetflag) values
- (1, 'หนังสือ', 'Book', 'หนังสือทั่วไป', '00000nam a2200000 a 4500', '      s2569    th            000 0 tha d', '/ISN/', '/Title/ISN/Quantity/Prio/', 1, 0, 1),
- (2, 'วารสาร', 'Serial', 'วารสารและสิ่งพิมพ์ต่อเนื่อง', '00000nas a2200000 a 4500', '      c2569    th  x p       0   a0tha d', '/Title/', '/Title/Quantity/Prio/', 0, 1, 1);
+ (1, 'หนังสือ', 'Book', 'หนังสือทั่วไป', '00000nam a2200000 a 4500', '      s2569    th            000 0 tha d', '/ISN/', '/Title/ISN/Quantity/NetPrice/Budget/UnitID/Prio/', 1, 0, 1),
+ (2, 'วารสาร', 'Serial', 'วารสารและสิ่งพิมพ์ต่อเนื่อง', '00000nas a2200000 a 4500', '      c2569    th  x p       0   a0tha d', '/Title/', '/Title/Quantity/NetPrice/Budget/UnitID/Prio/', 0, 1, 1);
 
 -- Receipt: the default examination team (admin chairs it); claims after 30 days.
 insert into lib_acqexaminteam (excteamid, excteamdesc, defaultflag, useflag) values (1, 'คณะกรรมการตรวจรับพัสดุ', 1, 1);

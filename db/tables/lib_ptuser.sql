@@ -18,7 +18,6 @@ CREATE TABLE lib_ptuser (
     sip2pwd VARCHAR2(255),
     startdate VARCHAR2(30),
     status NUMBER,
-    unitcode VARCHAR2(255),
     unitid NUMBER,
     unitnameeng VARCHAR2(255),
     unitnamethai VARCHAR2(255),

@@ -263,7 +263,9 @@ namespace Oracle.ManagedDataAccess.Client
                 {
                     int j = sql.IndexOf('\n', i);
                     if (j < 0) j = n;
-                    sb.Append(sql, i, j - i);
+                    // Oracle ends a comment at the line's end after "--"; MariaDB needs a space
+                    // after it ("--ru.unitcode," was read as two minus signs).
+                    sb.Append("-- ").Append(sql, i + 2, j - i - 2);
                     i = j;
                 }
                 else if (c == '/' && i + 1 < n && sql[i + 1] == '*')

@@ -75,43 +75,53 @@ Public Class WorklistGiftsThanksTests
         Return seen
     End Function
 
-    ''' <summary>Fills the worklist's record dialog with a journal (record type 2) of that title and saves it.</summary>
+    ''' <summary>Fills the worklist's record dialog with a book (record type 1) of that title and saves it.</summary>
     Private Shared Function NewRecord(title As String, isbn As String, quantity As String) As Action(Of Form)
         Return Sub(d)
-                   Global.Acquisition.ComboValue.SelectValue(Session.Find(Of ComboBox)(d, "cbbType"), 2)
+                   Global.Acquisition.ComboValue.SelectValue(Session.Find(Of ComboBox)(d, "cbbType"), 1)
                    Session.Find(Of TextBox)(d, "tbxname").Text = title
                    Session.Find(Of TextBox)(d, "tbxauthor").Text = "สมชาย ใจดี"
                    Session.Find(Of TextBox)(d, "tbxisn").Text = isbn
                    Global.Acquisition.ComboValue.SelectValue(Session.Find(Of ComboBox)(d, "cbbPrio"), 3)
                    Session.Find(Of TextBox)(d, "tbxnetprice").Text = "300"
                    Session.Find(Of TextBox)(d, "tbxquantity").Text = quantity
+                   If quantity <> "" Then Session.Raise(d, "btBudgetunit_Click", Nothing, EventArgs.Empty)
                    Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
                    If d.Visible AndAlso quantity = "" Then
                        Session.Find(Of TextBox)(d, "tbxquantity").Text = "2"
+                       Session.Raise(d, "btBudgetunit_Click", Nothing, EventArgs.Empty)
                        Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
                    End If
                    If d.Visible Then d.Close()
                End Sub
     End Function
 
+    ''' <summary>The budget dialog's choice: unit 1 of budget 1.</summary>
+    Private Shared ReadOnly UnitOne As Action(Of Form) =
+        Sub(d)
+            Dim units = Session.Find(Of DataGridView)(d, "dgvBudgetUnit")
+            units.CurrentCell = units.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ColUnitID").Value) = "1").Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+            Session.Raise(d, "btOK_Click", Nothing, EventArgs.Empty)
+        End Sub
+
     <Fact>
     Public Sub A04_NewWorklistRecordsSavedAndTheSecondFlaggedAsARepeat()
         Dim form = Open("FastACQDash")
         Dim grid = Field(Of DataGridView)(form, "dgvProcurement")
         Dim asked = Run("OK", Sub() Session.Raise(form, "tsNew_Click", Nothing, EventArgs.Empty),
-                        New Dictionary(Of String, Action(Of Form)) From {{"DlgCreateRecord", NewRecord("ลุ่มน้ำเจ้าพระยา", "9789740000011", "")}})
+                        New Dictionary(Of String, Action(Of Form)) From {{"DlgCreateRecord", NewRecord("ลุ่มน้ำเจ้าพระยา", "9789740000011", "")}, {"DlgSelectBudgetUnit", UnitOne}})
         ' The quantity the record type requires is asked for first.
-        Assert.Equal({"DlgCreateRecord", "โปรดระบุจำนวนที่ต้องการ", "บันทึกข้อมูลเรียบร้อย"}, asked)
-        Assert.Equal("2", Scalar("select quantity from lib_acqrecord where isbnissn = '9789740000011'"))
+        Assert.Equal({"DlgCreateRecord", "โปรดระบุจำนวนที่ต้องการ", "DlgSelectBudgetUnit", "บันทึกข้อมูลเรียบร้อย"}, asked)
+        Assert.Equal("2", Scalar("select quantity from lib_acqrecord where title = 'ลุ่มน้ำเจ้าพระยา'"))
         Assert.Equal("ลุ่มน้ำเจ้าพระยา", CStr(grid.Rows(0).Cells("ColTitle").Value))
-        ' The same title again (its type's repeat key): the repeat dialog, answered Save, keeps the
+        ' The same ISBN again (its type's repeat key): the repeat dialog, answered Save, keeps the
         ' record flagged.
         Dim repeat = New Dictionary(Of String, Action(Of Form)) From {
-            {"DlgCreateRecord", NewRecord("ลุ่มน้ำเจ้าพระยา", "9789740000028", "1")},
-            {"DlgMessageDup", Sub(d) d.DialogResult = DialogResult.Yes}}
+            {"DlgCreateRecord", NewRecord("ลุ่มน้ำเจ้าพระยา ฉบับปรับปรุง", "9789740000011", "1")},
+            {"DlgMessageDup", Sub(d) d.DialogResult = DialogResult.Yes}, {"DlgSelectBudgetUnit", UnitOne}}
         asked = Run("OK", Sub() Session.Raise(form, "tsNew_Click", Nothing, EventArgs.Empty), repeat)
-        Assert.Equal({"DlgCreateRecord", "DlgMessageDup", "บันทึกข้อมูลเรียบร้อย"}, asked)
-        Assert.Equal("9789740000028", CStr(grid.Rows(0).Cells("ColISN").Value))
+        Assert.Equal({"DlgCreateRecord", "DlgSelectBudgetUnit", "DlgMessageDup", "บันทึกข้อมูลเรียบร้อย"}, asked)
+        Assert.Equal("ลุ่มน้ำเจ้าพระยา ฉบับปรับปรุง", CStr(grid.Rows(0).Cells("ColTitle").Value))
         Assert.Equal("1", CStr(grid.Rows(0).Cells("ColDuplicateFlagACQ").Value))
         form.Close()
     End Sub
@@ -172,6 +182,25 @@ Public Class WorklistGiftsThanksTests
         Assert.Equal({"FrmCreateThanksDoc", "โปรดระบุเรื่อง", "ยืนยันการบันทึกหนังสือขอบคุณ", "บันทึกข้อมูลเรียบร้อยแล้ว", "FrmShowDocument", "FrmPrintDialog"}, asked)
         Dim thkid = Scalar("select max(thkid) from lib_acqthkdoc where vdid = 3 and thksubject = 'ขอบคุณสำหรับหนังสือ'")
         Assert.Equal("2", Scalar("select count(*) from lib_acqthkitem where thkid = :t", New SQLParam(":t", thkid)))
+        form.Close()
+    End Sub
+    <Fact>
+    Public Sub A04_WorklistTitleBoughtChargesItsBudgetUnit()
+        Dim form = Open("FastACQDash")
+        Dim asked = Run("OK", Sub() Session.Raise(form, "tsNew_Click", Nothing, EventArgs.Empty),
+                        New Dictionary(Of String, Action(Of Form)) From {{"DlgCreateRecord", NewRecord("เกษตรไทย", "9789740000042", "2")}, {"DlgSelectBudgetUnit", UnitOne}})
+        Assert.Equal({"DlgCreateRecord", "DlgSelectBudgetUnit", "บันทึกข้อมูลเรียบร้อย"}, asked)
+        Dim grid = Field(Of DataGridView)(form, "dgvProcurement")
+        Assert.Equal("เกษตรไทย", CStr(grid.Rows(0).Cells("ColTitle").Value))
+        grid.Rows(0).Cells("ColCheck").Value = "True"
+        Dim buy = New Dictionary(Of String, Action(Of Form)) From {
+            {"DlgPurchaseDetail", Sub(d) Session.Raise(d, "btOk_Click", Nothing, EventArgs.Empty)},
+            {"DlgSlashDetail", Sub(d)
+                               End Sub}}
+        asked = Run("Yes", Sub() Session.Raise(form, "tbsPurchase_Click", Nothing, EventArgs.Empty), buy)
+        Assert.True(Scalar("select acqrecstatusid from lib_acqrecord where title = 'เกษตรไทย'") = "2", String.Join(" | ", asked))
+        ' Two copies at 300 come off the unit's balance.
+        Assert.Equal("-600", Scalar("select actualcost from lib_acqrectransac where acqtransacid = (select max(acqtransacid) from lib_acqrectransac where unitid = 1)"))
         form.Close()
     End Sub
 End Class
