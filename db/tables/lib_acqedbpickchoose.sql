@@ -5,7 +5,7 @@ CREATE TABLE lib_acqedbpickchoose (
     pchid NUMBER,
     pchisbn VARCHAR2(255),
     pchprice NUMBER,
-    pchstatus NUMBER,
+    pchstatus NUMBER DEFAULT 1,
     pchtime VARCHAR2(30),
     pchtitle VARCHAR2(255),
     repeatflag NUMBER,

@@ -195,6 +195,19 @@ Public Class QuotationBookFairEDBTests
         asked = Run("Yes", Sub() Click(toReceive, "ตรวจรับ"))
         Assert.True(Scalar("select count(*) from lib_acqedb e join lib_acqedbexamine x on x.edbid = e.edbid where e.edbstatus = 215 and e.edbtitle = 'ฐานข้อมูลวารสารวิทยาศาสตร์'") = "1", String.Join(" | ", asked))
         receipt.Close()
+        ' In use, titles are picked from it (one without its author, which is asked for).
+        Dim use = Open("edb")
+        Dim pick = Page(use, "TabControl1", 0)
+        Dim titles = New Dictionary(Of String, Action(Of Form)) From {{"DlgAddPickandChoose", Sub(d)
+                                                                                               Session.Find(Of TextBox)(d, "txtTitle").Text = "Journal of Information Science"
+                                                                                               Session.Raise(d, "btnOK_Click", Nothing, EventArgs.Empty)
+                                                                                               Session.Find(Of TextBox)(d, "txtAuthor").Text = "CILIP"
+                                                                                               Session.Find(Of TextBox)(d, "txtPrice").Text = "1200"
+                                                                                               Session.Raise(d, "btnOK_Click", Nothing, EventArgs.Empty)
+                                                                                           End Sub}}
+        asked = Run("Yes", Sub() Click(pick, "เพิ่มรายการ"), titles)
+        Assert.True(asked.Contains("โปรดระบุชื่อผู้แต่ง") AndAlso Field(Of DataGridView)(pick, "dgvDetail").RowCount = 1, String.Join(" | ", asked))
+        use.Close()
         ' Its renewal: approval document on a budget, approved, the vendor told, ordered, received.
         Dim renew = Open("edb-renew")
         Dim inUse = Page(renew, "TabControl1", 0)
