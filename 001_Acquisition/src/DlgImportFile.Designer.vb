@@ -704,7 +704,8 @@ Partial Class DlgImportFile
         'DlgImportFile
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        ' At its designed size: Mono measures the default font smaller than 7x16 and shrank it.
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(1126, 599)
         Me.MinimizeBox = False
         Me.Name = "DlgImportFile"

@@ -185,7 +185,8 @@ Partial Class DlgSearchAdd
         'DlgSearchAdd
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        ' At its designed size: Mono measures the default font smaller than 7x16 and shrank it.
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(393, 498)
         Me.MaximizeBox = False
         Me.MinimizeBox = False

@@ -304,3 +304,6 @@ insert into lib_acqedbsuggest (esgid, esgtitle, esgdescription, esgvdid, esglink
 -- (quotations).
 insert into lib_acqsuggestion (sgid, sgtitle, sgauthor, sgisbn, sgpublisher, sgyear, sgedition, sgquantity, sgprice, sgnetprice, sgreason, sgdate, sgtime, sgstatus, confirmflag, sgrepeatflag, suggestuserid, locationid, mattypeid, mediatype, langcode, prioid, upid, unit) values
  (41, 'สถิติสำหรับงานวิจัยสารสนเทศ', 'อรุณ แสงทอง', '9786160000413', 2, '2567', '1', 2, 1000, 1000, 'ใช้ประกอบการสอน', '25691208', '100000', 1, 1, 0, 2001, 1, 1, 0, 'tha', 3, null, 'เล่ม');
+
+-- The worklist columns the officer shows and exports (the worklist's column dialog saves them).
+insert into lib_acqshowcol (officerid, listcolumn) values (1, '/AcqCode/Title/Author/ISN/Quantity/CoverPrice/NetPrice/Unit/Publisher/Expiredate/Note/Year/Edition/');
