@@ -86,21 +86,27 @@ Public Class BookFair
     End Function
 
     ''' <summary>
-    ''' The price request to one shop for the titles acqbibid: its copies and prices, the shop's
-    ''' address and the letter template "docname" of this location.
+    ''' The price request number docno to one shop for the titles acqbibid: its copies and prices,
+    ''' the shop's address, the letter template "docname" of this location and its name, the date.
     ''' </summary>
     Public Function QueryBookfairQuotationDoc(ByVal acqbibid As String, ByVal docname As String, ByVal doctype As Integer, ByVal bookshop As String, ByVal docno As String) As DataTable
         strSQL = "select bib.acqbibid, count(i.acqitemid) as quantity, bib.title || ' / ' || bib.author as itemtitle, bib.isbn, i.price, i.discount, i.netprice,"
         strSQL &= " v.vdid, nvl(v.vdnameth, v.vdnameeng) as vdname, v.vdaddrth, v.vdprovince, v.vdpostcode, v.vdfax, v.vdtel, v.vdmail, v.vdcontectperson,"
-        strSQL &= " d.subject, d.body, d.footer, d.patron, d.position, d.tel, d.fax, d.docname, :docno as docno, '' as duedate"
-        strSQL &= " from lib_acqitem i, lib_acqbib bib, lib_acqvendor v, lib_acqdocumenttemplate d"
+        strSQL &= " d.subject, d.body, d.footer, d.patron, d.position, d.tel, d.fax, d.docname, :docno as qtid, nvl(l.locationnamethai, l.locationnameeng) as locationname"
+        strSQL &= " from lib_acqitem i, lib_acqbib bib, lib_acqvendor v, lib_acqdocumenttemplate d, lib_location l"
         strSQL &= " where i.acqbibid = bib.acqbibid and i.bookshop = v.vdid and i.bookshop = :bookshop and bib.acqbibid in (" & Ids(acqbibid) & ")"
-        strSQL &= " and d.docabb = :docname and d.doctype = :doctype and d.locationid = :locationid"
+        strSQL &= " and d.docabb = :docname and d.doctype = :doctype and d.locationid = :locationid and l.locationid = d.locationid"
         strSQL &= " group by bib.acqbibid, bib.title, bib.author, bib.isbn, i.price, i.discount, i.netprice, v.vdid, v.vdnameth, v.vdnameeng, v.vdaddrth, v.vdprovince, v.vdpostcode,"
-        strSQL &= " v.vdfax, v.vdtel, v.vdmail, v.vdcontectperson, d.subject, d.body, d.footer, d.patron, d.position, d.tel, d.fax, d.docname order by itemtitle"
+        strSQL &= " v.vdfax, v.vdtel, v.vdmail, v.vdcontectperson, d.subject, d.body, d.footer, d.patron, d.position, d.tel, d.fax, d.docname, l.locationnamethai, l.locationnameeng order by itemtitle"
         Dim dt As DataTable = New DbExecute().GetRows(strSQL, New SQLParam(":docno", docno), New SQLParam(":bookshop", bookshop), New SQLParam(":docname", docname),
                                                       New SQLParam(":doctype", doctype.ToString), New SQLParam(":locationid", Library.LibConfig.LocationID))
-        Return If(dt, New DataTable)
+        If dt Is Nothing Then Return New DataTable
+        ' The letter's date, as the other request letters print it.
+        dt.Columns.Add("serverdate", GetType(String))
+        For Each r As DataRow In dt.Rows
+            r("serverdate") = New AcqClass().ConvertLongDate(Dates.DateTime.GetServerDateTime("yyyyMMdd", True))
+        Next
+        Return dt
     End Function
 
     ''' <summary>

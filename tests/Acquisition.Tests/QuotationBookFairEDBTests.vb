@@ -356,7 +356,19 @@ Public Class QuotationBookFairEDBTests
         Assert.IsType(Of Global.Acquisition.FrmBookFair)(form)
         Dim fair = Page(form, "TabControl1", 0)
         Dim titles = Session.Find(Of DataGridView)(fair, "dgvSuggestion")
-        titles.CurrentCell = titles.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColACQBIBID").Value) = acqbibid).Cells("ColNo")
+        Dim title = titles.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColACQBIBID").Value) = acqbibid)
+        titles.CurrentCell = title.Cells("ColNo")
+        ' The shop is asked for its price in a printed request.
+        title.Cells("ColCheck").Value = True
+        Dim request = New Dictionary(Of String, Action(Of Form)) From {{"FrmContactBookshop", Sub(d)
+                                                                                               For Each r As DataGridViewRow In Session.Find(Of DataGridView)(d, "dgvVendor").Rows
+                                                                                                   r.Cells(0).Value = CStr(r.Cells("ColVDID").Value) = "1"
+                                                                                               Next
+                                                                                               Session.Find(Of DateTimePicker)(d, "dtpEnd").Value = Date.Today.AddDays(7)
+                                                                                               Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                                                                           End Sub}}
+        asked = Run("Yes", Sub() Session.Raise(fair, "btnQuotation_Click", Nothing, EventArgs.Empty), request)
+        Assert.True(asked.Take(3).SequenceEqual({"FrmContactBookshop", "ยืนยันการพิมพ์ใบขอเสนอราคา", "FrmShowDocument"}), String.Join(" | ", asked))
         Dim shops = Session.Find(Of DataGridView)(fair, "dgvItem")
         Dim shop = shops.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Colbs").Value) = "1")
         shops.CurrentCell = shop.Cells("Colbookshop")
