@@ -644,7 +644,9 @@ Partial Public Class FrmSuggestion
         Me.Cursor = Cursors.WaitCursor
         If Insert_AcqItem() Then
             Update_ResourceItem(2)
-            objPolicy.SendMailProcess(2, SGIDList, Policy.mailType.user, 0)
+            ' The suggesters are told of the copies their suggestions became (by acquisition item).
+            Dim items = From r As DataRow In New DbExecute().GetRows("select acqitemid from lib_acqitem where origin='SG' and processid=2 and originid in (" & SGIDList & ")").Rows Select CStr(r(0))
+            objPolicy.SendMailProcess(2, String.Join(",", items), Policy.mailType.user, 1)
         End If
         Me.Cursor = Cursors.Default
     End Sub

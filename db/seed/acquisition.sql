@@ -261,6 +261,8 @@ insert into lib_ptuser (userid, memberid, barcode, usercode, pttypeid, locationi
   select 2001, 2001, 'P2001', 'P2001', 1, 1, 1, 0, 0, '25600101', '25991231', 0, 0 from dual
   union all select 2002, 2002, 'P2002', 'P2002', 1, 1, 1, 0, 0, '25600101', '25991231', 0, 0 from dual
   union all select 2000, 1, 'S0001', 'S0001', 1, 1, 1, 0, 0, '25600101', '25991231', 0, 0 from dual;
+-- They are staff: the mail that tells suggesters of their titles' step reads the e-mail of an employee.
+insert into lib_ptemployee (userid) values (2001), (2002);
 insert into lib_acqlocationresp (locationid, officerid) values (1, 1);
 
 -- Suggestions patrons confirmed on the web (status 1), waiting in FrmSuggestion, and one new one

@@ -459,6 +459,7 @@ Public Class AcqJobTests
         Tick(grid, "ColSGID", "1")
         Dim asked = Session.Answering("Yes", Sub() Session.Raise(form, "BtnACQ_Click", Nothing, EventArgs.Empty))
         Assert.True(Scalar("select sgstatus from lib_acqsuggestion where sgid = 1") = "2", String.Join(" | ", asked))
+        Assert.False(asked.Any(Function(text) text.Contains("06.9.76.1")), String.Join(" | ", asked))
         Assert.Equal("2", Scalar("select count(*) from lib_acqitem i join lib_acqbib b on i.acqbibid = b.acqbibid where b.title = 'การจัดการห้องสมุดยุคดิจิทัล' and i.processid = 2"))
         form.Close()
     End Sub
