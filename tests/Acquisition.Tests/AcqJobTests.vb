@@ -455,6 +455,8 @@ Public Class AcqJobTests
     Public Sub A10_SuggestionSentToAcquisitionBecomesATitleWaitingForSelection()
         Dim form = Open("suggestion")
         Dim grid = Field(Of DataGridView)(form, "dgvSuggestion")
+        ' 50 suggestions a page, so suggestion 1 is on the first however many the other tests sent on.
+        Field(Of ToolStripComboBox)(form, "cmbListNum").SelectedIndex = 2
         Assert.Contains(grid.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ColSGID").Value) = "1")
         Tick(grid, "ColSGID", "1")
         Dim asked = Session.Answering("Yes", Sub() Session.Raise(form, "BtnACQ_Click", Nothing, EventArgs.Empty))
