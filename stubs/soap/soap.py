@@ -8,6 +8,7 @@ A plain GET answers 200 with the service name, as the clients probe the URL befo
 import base64
 import json
 import os
+import re
 import sys
 import threading
 import xml.etree.ElementTree as ET
@@ -142,7 +143,10 @@ def serve(port, ops, title):
         def do_POST(self):
             raw = self.rfile.read(int(self.headers.get("Content-Length", 0)))
             try:
-                body = child(ET.fromstring(raw), "Body")
+                root = ET.fromstring(re.sub(rb"&#([xX][0-9a-fA-F]+|[0-9]+);", ctrl_ref, raw))
+                for e in root.iter():
+                    e.text = e.text and e.text.translate(CTRL)
+                body = child(root, "Body")
                 request = body[0]
                 op = local(request.tag)
                 if op not in ops:
@@ -161,6 +165,14 @@ def serve(port, ops, title):
 
 
 LOCK = threading.Lock()
+# XML 1.0 has no control characters; .NET writes them (MARC's 0x1E and 0x1F) as references such as
+# &#x1F;, which ElementTree refuses: they are read as private-use characters and turned back.
+CTRL = {0xE000 + c: c for c in range(32) if c not in (9, 10, 13)}
+
+
+def ctrl_ref(m):
+    n = int(m.group(1)[1:], 16) if m.group(1)[:1] in b"xX" else int(m.group(1))
+    return chr(0xE000 + n).encode() if 0xE000 + n in CTRL else m.group(0)
 
 
 def args():

@@ -35,7 +35,7 @@ Public Class CatalogingJobTests
     End Sub
 
     ''' <summary>A catalogued record (leader, 001, 008, 245, 100, bibinfo) indexed by the index service as a save does.</summary>
-    Private Function NewRecord(ByVal title As String) As String
+    Friend Function NewRecord(ByVal title As String) As String
         Dim bibid As String = Scalar(NextBibId)
         db.Execute("insert into lib_bibleader (bibid, leader) values (:b, '00000nam a2200000   4500')", New SQLParam(":b", bibid))
         db.Execute("insert into lib_bibinfo (bibid, bibstatusid) values (:b, 1)", New SQLParam(":b", bibid))
