@@ -1,0 +1,58 @@
+Imports BelsaVik.Database
+
+''' <summary>A04's import: a sheet of titles read into the worklist's import dialog and saved.</summary>
+Partial Public Class WorklistGiftsThanksTests
+    <Fact>
+    Public Sub A04_SheetRowsListedAndTheTickedOnesImportedIntoTheWorklist()
+        Dim tag = Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "acqimport" & tag & ".xlsx")
+        Dim rows = {New Object() {"TITLE", "AUTHOR", "ISN", "UNIT", "NOTE", "Year", "Edition", "Reason", "VENDOR", "EXPIREDATE", "QUANTITY", "COPY", "PRICE", "NET PRICE"},
+                    New Object() {"ป่าชายเลนไทย " & tag, "สมชาย ใจดี", "9789740000103", "เล่ม", "", "2567", "1", "", "บริษัท ศูนย์หนังสือ จำกัด", "", 2, 1, 250, 200},
+                    New Object() {"Thai Mangroves " & tag, "Somchai Jaidee", "9789740000110", "เล่ม", "", "2567", "1", "", "บริษัท ศูนย์หนังสือ จำกัด", "", 1, 1, 300, 280},
+                    New Object() {"ไม่มีเลขมาตรฐาน " & tag, "สมชาย ใจดี", "", "เล่ม", "", "2567", "1", "", "บริษัท ศูนย์หนังสือ จำกัด", "", 1, 1, 100, 90}}
+        Using book As New OfficeOpenXml.ExcelPackage()
+            Dim sheet = book.Workbook.Worksheets.Add("Books")
+            For r = 0 To rows.Length - 1
+                For c = 0 To rows(r).Length - 1
+                    sheet.Cells(r + 1, c + 1).Value = rows(r)(c)
+                Next
+            Next
+            book.SaveAs(New IO.FileInfo(file))
+        End Using
+        Dim form = Open("FastACQDash")
+        Dim counts As String() = Nothing
+        Dim import = New Dictionary(Of String, Action(Of Form)) From {
+            {"DlgImportFile", Sub(d)
+                                  Session.Raise(d, "tsbType_Click", Nothing, EventArgs.Empty)
+                                  Session.Raise(d, "tsbBrowse_Click", Nothing, EventArgs.Empty)
+                                  For Each r As DataGridViewRow In Field(Of DataGridView)(d, "dgvResource").Rows
+                                      r.Cells("ColCheckBox").Value = CStr(r.Cells("ColISN").Value) <> ""
+                                  Next
+                                  Session.Raise(d, "tsbBudget_Click", Nothing, EventArgs.Empty)
+                                  counts = {Session.Find(Of Control)(d, "btAll").Text, Session.Find(Of Control)(d, "btPassed").Text, Session.Find(Of Control)(d, "btBlock").Text}
+                                  Session.Raise(d, "tsbImport_Click", Nothing, EventArgs.Empty)
+                                  If d.Visible Then d.Close()
+                              End Sub},
+            {"DlgSelectType", Sub(d)
+                                  If Field(Of String)(d, "TypeButton") = "SetType" Then Global.Acquisition.ComboValue.SelectValue(Session.Find(Of ComboBox)(d, "cbbSelected"), 1)
+                                  Session.Raise(d, "btSetType_Click", Nothing, EventArgs.Empty)
+                              End Sub},
+            {"DialogForm", Sub(d)
+                               d.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                               d.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+                           End Sub},
+            {"DlgProcessAnalysis", Sub(d)
+                                   End Sub},
+            {"DlgSelectBudgetUnit", UnitOne}}
+        Dim asked = Run("No", Sub() Session.Raise(form, "tsImport_Click", Nothing, EventArgs.Empty), import)
+        IO.File.Delete(file)
+        ' The row without its ISBN, which the book type requires, is listed but blocked; the saved
+        ' rows take the budget unit chosen and the vendor the sheet names.
+        Assert.Equal({"All (3)", "Passed (2)", "Block (1)"}, counts)
+        Assert.True(Scalar("select count(*) from lib_acqrecord where title like :t and unitid = 1 and vdid = 1", New SQLParam(":t", "%" & tag)) = "2", String.Join(" | ", asked))
+        Assert.Equal("2", Scalar("select quantity from lib_acqrecord where title = :t", New SQLParam(":t", "ป่าชายเลนไทย " & tag)))
+        Dim listed = Field(Of DataGridView)(form, "dgvProcurement").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("ColTitle").Value)).ToList
+        Assert.Contains("Thai Mangroves " & tag, listed)
+        form.Close()
+    End Sub
+End Class
