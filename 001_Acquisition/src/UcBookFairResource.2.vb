@@ -204,6 +204,21 @@ Partial Public Class UcBookFairResource
         Load_ACQITEM(0)
     End Sub
 
+    ''' <summary>
+    ''' The items in process 2 of title acqbibid under budget unit upid, at the shops and for the
+    ''' members the list shows for it.
+    ''' </summary>
+    Private Function ItemIDs(ByVal acqbibid As String, ByVal upid As String) As List(Of String)
+        Dim ids As New List(Of String)
+        For Each row As DataRow In SGDT.Select("acqbibid = " & acqbibid)
+            If row("upid").ToString <> upid Then Continue For
+            For Each item As DataRow In New BookFair().QueryAcqItemIDFromAcqBibID("2", acqbibid, "", "", row("patronid").ToString, row("bookshop").ToString).Rows
+                If item("upid").ToString = upid AndAlso Not ids.Contains(item("acqitemid").ToString) Then ids.Add(item("acqitemid").ToString)
+            Next
+        Next
+        Return ids
+    End Function
+
     Private Function CheckedTitles() As List(Of String)
         Dim ids As New List(Of String)
         For Each row As DataGridViewRow In dgvSuggestion.Rows
@@ -279,8 +294,10 @@ Partial Public Class UcBookFairResource
 
     Private Sub dgvSuggestion_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgvSuggestion.SelectionChanged
         If dgvSuggestion.CurrentRow Is Nothing OrElse SGDT Is Nothing Then Exit Sub
-        ACQBIBID = dgvSuggestion.CurrentRow.Cells("ColACQBIBID").Value.ToString
-        ITEMUPID = dgvSuggestion.CurrentRow.Cells("Colupid").Value.ToString
+        ' Rows.Add raises this before the new row's cells are filled, so a cell may be Nothing.
+        ACQBIBID = Convert.ToString(dgvSuggestion.CurrentRow.Cells("ColACQBIBID").Value)
+        ITEMUPID = Convert.ToString(dgvSuggestion.CurrentRow.Cells("Colupid").Value)
+        If ACQBIBID = "" Then Exit Sub
         For Each row As DataRow In SGDT.Select("acqbibid = " & ACQBIBID)
             If row("upid").ToString <> ITEMUPID Then Continue For
             ShowBudget(row, txtBName, txtBCode, txtBAmount, txtBBalance, txtBBalanceTemp)
@@ -320,6 +337,177 @@ Partial Public Class UcBookFairResource
         If ACQBIBID = "" Then Exit Sub
         Dim frm As New FrmCompareBookfair(ACQBIBID, "")
         If frm.ShowDialog() = DialogResult.OK Then tsbRefresh_Click(sender, e)
+    End Sub
+
+    Private Sub tsbNew_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbNew.Click
+        Dim dlg As New DlgAddBookFair(DlgAddBookFair.EditMode.add, "", "", 1)
+        If dlg.ShowDialog = DialogResult.OK Then tsbRefresh_Click(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Opens the chosen title in the detail panel for editing, with its items (ACQITEMID), budget
+    ''' unit, member and quantity.
+    ''' </summary>
+    Private Sub tsbEditDetail_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbEditDetail.Click
+        editmode = True
+        If dgvSuggestion.Rows.Count = 0 Then Exit Sub
+        btnSelectUser.Enabled = True
+        btnSelectBudget.Enabled = True
+        tabSave.Enabled = True
+        SplitContainer1.Panel2Collapsed = False
+        ClearControl(GlobalVar.EditMode.Edit)
+        ACQITEMID = String.Join(",", ItemIDs(ACQBIBID, ITEMUPID))
+        For Each row As DataRow In SGDT.Select("acqbibid = " & ACQBIBID)
+            If row("upid").ToString <> ITEMUPID Then Continue For
+            BudgetID = ITEMUPID
+            PATRONID = row("patronid").ToString
+            curQTY = CInt(row("quantity").ToString)
+            With DirectCast(objBook, UcBookFair)
+                .txtBookTitle.Text = Cell(row, "TITLE") : .txtAuthor.Text = Cell(row, "AUTHOR")
+                .txtISBN.Text = Cell(row, "ISBN") : .txtEdition.Text = Cell(row, "EDITION")
+                .txtUnit.Text = Cell(row, "UNIT") : .txtYear.Text = Cell(row, "YEAR")
+                .txtQuantity.Text = Cell(row, "QUANTITY") : .txtReason.Text = Cell(row, "REASON")
+                .txtPrice.Text = Val(Cell(row, "PRICE")).ToString("#,##0.00") : .txtNetprice.Text = Val(Cell(row, "NETPRICE")).ToString("#,##0.00")
+                SelectValue(.cmbPublisher, Cell(row, "PUBLISHERID")) : SelectValue(.cmbLanguage, Cell(row, "LANGCODE"))
+                SelectValue(.cmbPriority, Cell(row, "PRIOID")) : SelectValue(.cmbBookShop, Cell(row, "BOOKSHOP"))
+            End With
+        Next
+    End Sub
+
+    Private Sub tsbclear_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbclear.Click
+        editmode = False
+        tabSave.Enabled = False
+        btnSelectUser.Enabled = False
+        btnSelectBudget.Enabled = False
+        ClearControl(GlobalVar.EditMode.View)
+        dgvSuggestion_SelectionChanged(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Saves the title edited in the detail panel as a book-fair title (Update_Bookfair), with the
+    ''' chosen budget unit and member, checked as FrmSelectAcq checks its titles.
+    ''' </summary>
+    Private Sub tabSave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tabSave.Click
+        Dim book As New AcqResourceType.Book
+        With DirectCast(objBook, UcBookFair)
+            book.TITLE = objClass.ReTextToInsert(.txtBookTitle.Text)
+            book.AUTHOR = objClass.ReTextToInsert(.txtAuthor.Text)
+            book.ISBN = Replace(.txtISBN.Text, " ", "")
+            book.EDITION = .txtEdition.Text
+            book.UNIT = .txtUnit.Text
+            book.YEAR = .txtYear.Text
+            book.PRICE = Replace(.txtPrice.Text, ",", "")
+            book.NETPRICE = Replace(.txtNetprice.Text, ",", "")
+            If CDbl(book.NETPRICE) = 0 Then book.NETPRICE = book.PRICE
+            book.DISCOUNT = If(book.PRICE <> "0.00" And book.NETPRICE <> "0.00", ((CDbl(book.PRICE) - CDbl(book.NETPRICE)) / CDbl(book.PRICE) * 100).ToString("###0.00"), "0.00")
+            book.BOOKSHOP = .cmbBookShop.SelectedValue.ToString
+            book.PUBLISHERID = .cmbPublisher.SelectedValue.ToString
+            book.LANGCODE = .cmbLanguage.SelectedValue.ToString
+            book.PRIOID = CInt(.cmbPriority.SelectedValue.ToString)
+            book.QUANTITY = CInt(Replace(Replace(.txtQuantity.Text, ",", ""), ".", ""))
+            book.REASON = .txtReason.Text
+        End With
+        book.LOCATIONID = CInt(BelsaVik.Library.LibConfig.LocationID)
+        book.MATTYPEID = CInt(cmbMatType.SelectedValue.ToString)
+        book.UPID = BudgetID
+        ' 2, as FrmSelectAcq's _CRTYPEID and DlgAddBookFair's addType.
+        book.CRTYPEID = 2
+        book.OFFICERID = Users.UserID
+        book.PATRONID = If(PATRONID = "", objClass.GetMemberidByOfficerid(Users.UserID), PATRONID)
+        book.CREATEDATE = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True)
+        book.CREATETIME = objClass.GetServerTime()
+        book.ORIGIN = If(GlobalVar.isParallelSite, BelsaVik.Library.LibConfig.OrgCode, "CR")
+        Dim missing As String = If(book.TITLE = "", "โปรดระบุชื่อเรื่อง", If(book.AUTHOR = "", "โปรดระบุชื่อผู้แต่ง", If(book.ISBN = "", "โปรดระบุ ISBN", If(book.YEAR = "", "โปรดระบุปีที่พิมพ์", ""))))
+        If missing <> "" Then
+            MessageBox.Show(BelsaVik.MessageLanguage.getMessage(Me.GetType, missing), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
+        If CDbl(book.PRICE) < CDbl(book.NETPRICE) Then
+            MessageBox.Show(BelsaVik.MessageLanguage.getMessage(Me.GetType, "ราคาหน้าปกน้อยกว่าราคาสุทธิ"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+        If Not ISBN_ISSN.Verify(book.ISBN) AndAlso MessageBox.Show(BelsaVik.MessageLanguage.getMessage(Me.GetType, "ระบุ ISBN : {0} ไม่ถูกต้อง  vbCrLf  ต้องการทำงานต่อหรือไม่", book.ISBN), "", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) <> DialogResult.Yes Then Exit Sub
+        objSuggestion.CheckRepeat(book.TITLE, book.AUTHOR, book.ISBN, book.YEAR, book.EDITION, "")
+        book.REPEATNOTE = objSuggestion._RepeatNote
+        book.BIBID = objSuggestion._BIBID
+        book.RACQBIBID = objSuggestion._ACQBIBID
+        book.REPEATFLAG = If(objSuggestion._isRepeat, 1, 0)
+        book.ISBOOKFAIR = 1
+        If objResource.Update_Bookfair(book, ACQBIBID, ACQITEMID, curQTY) Then
+            MessageBox.Show(BelsaVik.MessageLanguage.getMessage(Me.GetType, "บันทึกข้อมูลเรียบร้อยแล้ว"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            tsbclear_Click(sender, e)
+            tsbRefresh_Click(sender, e)
+        End If
+    End Sub
+
+    Private Sub btnSelectBudget_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSelectBudget.Click
+        Dim dlg As New DlgSelectBudget2(objPolicy.QueryCurBudgetYear, False)
+        If dlg.ShowDialog() = DialogResult.OK Then
+            BudgetID = dlg._UPID
+            txtBName.Text = dlg._NameTH & " " & dlg._Year
+            txtBCode.Text = dlg._Code
+            txtBAmount.Text = CDbl(dlg._Amount).ToString("#,##0.00")
+            txtBBalance.Text = CDbl(dlg._Balance).ToString("#,##0.00")
+            txtBBalanceTemp.Text = CDbl(dlg._BalanceTemp).ToString("#,##0.00")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Picks the suggesting member through Patron's search dialog.
+    ''' </summary>
+    Private Sub btnSelectUser_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSelectUser.Click
+        Dim asm As Reflection.Assembly = Reflection.Assembly.LoadFrom(My.Application.Info.DirectoryPath & "\Patron\Patron.exe")
+        Dim search As ItfPatronSearch = CType(Activator.CreateInstance(asm.GetType(asm.GetName().Name & ".FrmPTSearch")), ItfPatronSearch)
+        search.sSearchType = BelsaVik.GlobalVar.sPatron.COno
+        If search.getForm.ShowDialog() = DialogResult.OK Then
+            PATRONID = search.sMemberID
+            txtApprover.Text = objClass.GetUserNameByMemberid(PATRONID)
+            txtEmail.Text = objClass.GetUserEmailbyMemberid(PATRONID)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Marks the items of the checked titles as not acquired, with the cause DlgNotAcq asks for,
+    ''' while the titles are held (lib_acqhandle) against other officers.
+    ''' </summary>
+    Private Sub btnNoAcq_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnNoAcq.Click
+        List = New ArrayList
+        For Each row As DataGridViewRow In dgvSuggestion.Rows
+            If Not CBool(row.Cells("ColCheck").Value) Then Continue For
+            List.AddRange(ItemIDs(row.Cells("ColACQBIBID").Value.ToString, row.Cells("Colupid").Value.ToString))
+        Next
+        If List.Count = 0 Then
+            MessageBox.Show(BelsaVik.MessageLanguage.getMessage(Me.GetType, "เลือกทรัพยากรที่ไม่ต้องการจัดซื้อ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
+        SGIDList = String.Join(",", List.ToArray())
+        If objClass.IsHandled(SGIDList, "2") Then Exit Sub
+        Dim acqbibList As New ArrayList(CheckedTitles().Distinct().ToList())
+        If Not objClass.saveAcqHandle(acqbibList) Then Exit Sub
+        Dim dlg As New DlgNotAcq(SGIDList, DlgNotAcq.sgType.additem)
+        If dlg.ShowDialog = DialogResult.OK Then
+            objClass.deleteAcqHandle(acqbibList)
+            objPolicy.SendMailProcess(0, SGIDList, Policy.mailType.user, 1)
+            tsbRefresh_Click(sender, e)
+        Else
+            objClass.deleteAcqHandle(acqbibList)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Checks the chosen title against the catalogue (FrmCheckRepeat) when it is linked to a
+    ''' record.
+    ''' </summary>
+    Private Sub btnCheckRepeat_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCheckRepeat.Click
+        If dgvSuggestion.Rows.Count = 0 Then Exit Sub
+        Try
+            Dim bibid As String = New BelsaVik.Database.DbExecute().GetResult("select bibid from lib_acqbib where acqbibid= " & CLng(ACQBIBID))
+            If bibid = "" Then Exit Sub
+            Dim dlg As New FrmCheckRepeat(ACQBIBID, DirectCast(objBook, UcBookFair).txtBookTitle.Text, bibid, True, False)
+            If dlg.ShowDialog = DialogResult.OK Then tsbRefresh_Click(sender, e)
+        Catch ex As Exception
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 3, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
     End Sub
 #End Region
 
