@@ -351,4 +351,74 @@ Partial Public Class UcQuotationResource
         End Try
     End Sub
 
+    Private Sub tsbSearch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbSearch.Click
+        pnCondition1.Visible = Not pnCondition1.Visible
+    End Sub
+
+    Private Sub lblSplit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lblSplit.Click
+        SplitContainer1.Panel2Collapsed = Not SplitContainer1.Panel2Collapsed
+        lblSplit.ImageIndex = If(SplitContainer1.Panel2Collapsed, 1, 0)
+    End Sub
+
+    Private Sub btnFirst_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnFirst.Click
+        Load_ACQITEM(0)
+    End Sub
+
+    Private Sub btnPrev_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPrev.Click
+        Load_ACQITEM(pageNo - 1)
+    End Sub
+
+    Private Sub btnNext_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnNext.Click
+        Load_ACQITEM(pageNo + 1)
+    End Sub
+
+    Private Sub btnLast_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnLast.Click
+        Load_ACQITEM(pageCount - 1)
+    End Sub
+
+    Private Sub cmbListNum_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbListNum.SelectedIndexChanged
+        If SGDT IsNot Nothing AndAlso SGDT.Rows.Count > 0 Then Load_ACQITEM(0)
+    End Sub
+
+    Private Sub dgvSuggestion_Click(ByVal sender As Object, ByVal e As EventArgs) Handles dgvSuggestion.Click
+        If dgvSuggestion.CurrentRow IsNot Nothing Then dgvSuggestion.CurrentRow.Cells("ColCheck").Value = Not CBool(dgvSuggestion.CurrentRow.Cells("ColCheck").Value)
+    End Sub
+
+    Private Sub ckbAll_MouseCaptureChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ckbAll.MouseCaptureChanged
+        For Each row As DataGridViewRow In dgvSuggestion.Rows
+            row.Cells("ColCheck").Value = ckbAll.Checked
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Shows the chosen title, in the budget unit of its row, in the detail panel.
+    ''' </summary>
+    Private Sub dgvSuggestion_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgvSuggestion.SelectionChanged
+        If dgvSuggestion.CurrentRow Is Nothing Then Exit Sub
+        ' Rows.Add raises this before the new row's cells are filled, so a cell may be Nothing.
+        ACQBIBID = Convert.ToString(dgvSuggestion.CurrentRow.Cells("ColACQBIBID").Value)
+        ACQITEMID = Convert.ToString(dgvSuggestion.CurrentRow.Cells("ColACQITEMID").Value)
+        ItemUPID = Convert.ToString(dgvSuggestion.CurrentRow.Cells("Colupid").Value)
+        If Not editmode Then Load_Detail()
+    End Sub
+
+    Private Sub dgvSuggestion_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles dgvSuggestion.CellFormatting
+        Dim p As Point = Me.PointToClient(MousePosition)
+        If dgvSuggestion.Columns(e.ColumnIndex).Name = "ColPic" Then
+            If dgvSuggestion.CurrentRow.Cells("ColComplete").Value.ToString = "No" Then
+                ToolTip1.Show("ข้อมูลทรัพยากรไม่สมบูรณ์" & vbNewLine & dgvSuggestion.CurrentRow.Cells("ColCompleteComment").Value.ToString, Me, p, 1000)
+            ElseIf dgvSuggestion.CurrentRow.Cells("ColComplete").Value.ToString = "Yes" Then
+                ToolTip1.Show("ข้อมูลทรัพยากรสมบูรณ์" & vbNewLine & dgvSuggestion.CurrentRow.Cells("ColCompleteComment").Value.ToString, Me, p, 1000)
+            End If
+        End If
+    End Sub
+
+    ''' <summary>Withdraws the current title from the price agreement (Del_ACQITEM) and lists again.</summary>
+    Private Sub tsbDelete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbDelete.Click
+        If Del_ACQITEM() Then
+            Query_AcqItem("4", "", 0, "", "9999", "9999", "9999", "9999", "", "", "9999")
+            Load_ACQITEM(pageNo)
+        End If
+    End Sub
+
 End Class

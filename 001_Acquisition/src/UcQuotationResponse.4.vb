@@ -426,5 +426,41 @@ Partial Public Class UcQuotationResponse
         End Try
     End Function
 
+    Private Sub cmbListNum_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbListNum.SelectedIndexChanged
+        If Docdt IsNot Nothing AndAlso Docdt.Rows.Count > 0 Then Load_Doc(0)
+    End Sub
+
+    Private Sub txtPage_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtPage.KeyDown
+        If e.KeyCode = Keys.Enter AndAlso IsNumeric(txtPage.Text) Then Load_Doc(CInt(txtPage.Text) - 1)
+    End Sub
+
+    Private Sub txtPage_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtPage.KeyPress
+        If Not Char.IsControl(e.KeyChar) AndAlso Not Char.IsDigit(e.KeyChar) Then e.Handled = True
+    End Sub
+
+    ''' <summary>
+    ''' The status icon of a title tells whether its response is saved, in the text Colcomment holds.
+    ''' </summary>
+    Private Sub dgvQuotationResource_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles dgvQuotationResource.CellFormatting
+        If e.RowIndex >= 0 AndAlso dgvQuotationResource.Columns(e.ColumnIndex).Name = "Colstatus" Then
+            dgvQuotationResource.Rows(e.RowIndex).Cells(e.ColumnIndex).ToolTipText = CStr(dgvQuotationResource.Rows(e.RowIndex).Cells("Colcomment").Value)
+        End If
+    End Sub
+
+    ''' <summary>Prints the request for quotation sent to the chosen vendor, as FrmContactVendor prints it.</summary>
+    Private Sub ToolStripButton2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButton2.Click
+        If _VDID = "" Then Exit Sub
+        Dim docname As String = If(BelsaVik.LocalSettings.Default.SysCulture.ToString = "en", "quotation-EN", "quotation-TH")
+        Dim dlg As New FrmShowDocument(objDoc.GetDocument("quotation", docname, True, _QTID, _VDID, 0, "", acqSort.Defaultvalue), FrmShowDocument.Doc.quo)
+        dlg.ShowDialog()
+    End Sub
+
+    ''' <summary>Mails the request for quotation to the chosen vendor, as FrmContactVendor mails it.</summary>
+    Private Sub tsbEmail_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbEmail.Click
+        If _VDID = "" Then Exit Sub
+        Dim docname As String = If(BelsaVik.LocalSettings.Default.SysCulture.ToString = "en", "quotation-EN", "quotation-TH")
+        Dim dlg As New FrmShowEmail(objDoc.GetDocument("quotation", docname, False, _QTID, _VDID, 0, "", acqSort.Defaultvalue), FrmShowEmail.EmailType.quo)
+        dlg.ShowDialog()
+    End Sub
 
 End Class
