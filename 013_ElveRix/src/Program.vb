@@ -16,6 +16,14 @@ Public Class Program
 
         Application.EnableVisualStyles()
         Application.SetCompatibleTextRenderingDefault(False)
+        ' As .NET Framework does: an exception in a screen's event shows its dialog and the program goes on.
+        AddHandler Application.ThreadException, AddressOf ShowThreadException
         Application.Run(New FrmLogin)
+    End Sub
+
+    Private Shared Sub ShowThreadException(ByVal sender As Object, ByVal e As Threading.ThreadExceptionEventArgs)
+        Using dlg As New ThreadExceptionDialog(e.Exception)
+            If dlg.ShowDialog() = DialogResult.Abort Then Application.Exit()
+        End Using
     End Sub
 End Class
