@@ -27,6 +27,9 @@ Public NotInheritable Class FrmConnection
 
         dgvConnection.AutoGenerateColumns = False
         ColDB.DataPropertyName = "Name" : ColHost.DataPropertyName = "Host" : ColID.DataPropertyName = "ID" : ColUsed.DataPropertyName = "Default"
+        ' Mono sized the filling database-name column while ColID and ColUsed were still visible
+        ' and left it at its minimum when they were hidden; a layout sizes it again.
+        dgvConnection.PerformLayout()
 
         loadConnection()
     End Sub
@@ -127,8 +130,11 @@ Public NotInheritable Class FrmConnection
     Private Sub dgvConnection_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles dgvConnection.RowPostPaint
         With (dgvConnection.Rows(e.RowIndex))
             ' ColDefault has no data property, so its tick is rebuilt from the hidden ColUsed
-            ' value on every paint.
-            .Cells(ColDefault.Name).Value = (CStr(.Cells(ColUsed.Name).Value) = "1")
+            ' value on paint. Only a changed tick is set: under Mono setting a cell repaints the
+            ' row, which painted the grid again without end and left the dialogs it opens undrawn.
+            Dim used As Boolean = (CStr(.Cells(ColUsed.Name).Value) = "1")
+            If used.Equals(.Cells(ColDefault.Name).Value) Then Return
+            .Cells(ColDefault.Name).Value = used
             ' Mono's RefreshEdit throws when the current cell (a check box) has no editing control.
             If dgvConnection.EditingControl IsNot Nothing Then dgvConnection.RefreshEdit()
         End With

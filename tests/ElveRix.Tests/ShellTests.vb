@@ -81,6 +81,31 @@ Public Class ShellTests
     End Sub
 
     <Fact>
+    Public Sub S02_ConnectionListDrawnOnce_DatabaseNameInView()
+        Dim list As New FrmConnection
+        Dim grid = Find(Of DataGridView)(list, "dgvConnection")
+        Dim paints As Integer
+        AddHandler grid.RowPostPaint, Sub()
+                                          paints += 1
+                                          ' Hidden, a list painting without end lets the test go on.
+                                          If paints > 100 Then grid.Hide()
+                                      End Sub
+        list.Show()
+        Try
+            Dim until As Date = Now.AddSeconds(2)
+            Do While Now < until
+                Application.DoEvents()
+                Threading.Thread.Sleep(20)
+            Loop
+            ' Its row paint set the default tick again, which painted the list without end.
+            Assert.InRange(paints, 1, 20)
+            Assert.True(grid.Columns("ColDB").Width > 50)
+        Finally
+            list.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub S03_ProxySaved_PortMustBeANumber()
         Try
             Dim f As New FrmProxy
