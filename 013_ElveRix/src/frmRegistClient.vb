@@ -73,7 +73,8 @@ Public Class FrmRegistClient
             txtName.Text = dt.Rows(0).Item("registname").ToString
             ' Status "0" checks Close. Any other value leaves the designer default, Open, checked.
             rbtnotuse.Checked = (dt.Rows(0).Item("status").ToString = "0")
-            cboLocation.SelectedValue = lastLoc
+            ' Mono's ComboBox compares SelectedValue with the NUMBER column's Decimal unconverted.
+            cboLocation.SelectedValue = CDec(lastLoc)
             ' Reloads the zones for lastLoc so that lastZone can be selected in the new list.
             cboLocation_SelectedValueChanged(Nothing, EventArgs.Empty)
         End If
@@ -337,7 +338,7 @@ Public Class FrmRegistClient
         ' Reselects the stored zone. If it is not in the new list, the first zone is taken. An
         ' empty list leaves no zone selected.
         If lastZone <> "" Then
-            cboZone.SelectedValue = lastZone
+            cboZone.SelectedValue = CDec(lastZone)
         End If
         If cboZone.SelectedValue Is Nothing AndAlso cboZone.Items.Count > 0 Then
             cboZone.SelectedIndex = 0

@@ -171,6 +171,21 @@ Public Class ShellTests
     End Sub
 
     <Fact>
+    Public Sub S05_RegistrationShownAgainAndRenamed()
+        LoginOnline()
+        Dim mac As String = Client.MacAddress
+        Dim zone As String = Scalar("select b.vtczoneid from lib_client a, lib_virtualclient b where a.clientid=b.clientid and mcaddress=:p0 and vtcstatus=1", mac)
+        Dim f As New FrmRegistClient
+        ' The profile menu's registration shows this PC's location and zone (none was selected).
+        Assert.Equal(Scalar("select locationid from lib_vtczone where vtczoneid=:p0", zone), CStr(Find(Of ComboBox)(f, "cboLocation").SelectedValue))
+        Assert.Equal(zone, CStr(Find(Of ComboBox)(f, "cboZone").SelectedValue))
+        Find(Of TextBox)(f, "txtName").Text = "Renamed " & Now.Ticks
+        Answer(Sub() Click(f, "btnSave"))
+        Assert.Equal(DialogResult.OK, f.DialogResult)
+        Assert.Equal(Find(Of TextBox)(f, "txtName").Text, Scalar("select registname from lib_client where mcaddress=:p0 and status=1", mac))
+    End Sub
+
+    <Fact>
     Public Sub S05_ClientLimitStopsAnUnregisteredPc()
         Dim mac As String = Client.MacAddress
         Dim limit As String = Scalar("select value from lib_parameter where lower(key)='maxclient'")
