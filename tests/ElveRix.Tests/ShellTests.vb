@@ -373,13 +373,16 @@ Public Class ShellTests
     <Fact>
     Public Sub S12_ClosingLogsOut()
         Dim main = OpenMain()
-        Dim open As String = "select count(*) from lib_useronline where officerid=:p0 and clientid=:p1 and logoffdate is null and note is not null"
-        ' The session left open by the earlier login is marked; answering No keeps the window.
-        Assert.NotEqual("0", Scalar(open, Member.Users.UserID, PublicVar.ClientID))
+        Dim open As String = "select count(*) from lib_useronline where officerid=:p0 and clientid=:p1 and logoffdate is null"
+        ' The sessions left open before were marked by this login and logged off: one is online.
+        Assert.Equal("1", Scalar(open, Member.Users.UserID, PublicVar.ClientID))
         Answer(Sub() main.Close(), DialogResult.No)
         Assert.False(main.IsDisposed)
+        Assert.Equal("1", Scalar(open, Member.Users.UserID, PublicVar.ClientID))
         CloseMain(main)
+        ' Logged off with its date and time, the session leaves the online list for the history.
         Assert.Equal("0", Scalar(open, Member.Users.UserID, PublicVar.ClientID))
+        Assert.Equal("0", Scalar("select count(*) from lib_useronline where officerid=:p0 and clientid=:p1 and logofftime is null", Member.Users.UserID, PublicVar.ClientID))
     End Sub
 
     <Fact>
