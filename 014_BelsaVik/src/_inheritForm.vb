@@ -31,6 +31,9 @@ Public Class _inheritForm
     ''' <summary>The parameters this form was opened with, matched against lib_pinform.</summary>
     Public Property PinArgs As String()
 
+    ''' <summary>Raised when the title bar's pin added or removed this form's shortcut.</summary>
+    Public Event PinChanged As EventHandler
+
     ''' <summary>False keeps the form at its designed size: no maximize from the title bar.</summary>
     Public Property AllowResize As Boolean = True
 
@@ -197,5 +200,6 @@ Public Class _inheritForm
         ElseIf ShortcutForm.AddShortcut(info(0).PinID, Member.Users.UserID, Text) Then
             PinState = PinFormState.Pinned
         End If
+        RaiseEvent PinChanged(Me, EventArgs.Empty)
     End Sub
 End Class
