@@ -418,10 +418,19 @@ Public NotInheritable Class FrmMain
         RemoveHandler c.TextChanged, AddressOf ActiveMdiChild_TextChanged
         AddHandler c.TextChanged, AddressOf ActiveMdiChild_TextChanged
 
+        ' A pin made or removed from a restored child's own title bar reloads the shortcut panel,
+        ' as the header's pin does.
+        RemoveHandler DirectCast(c, _inheritForm).PinChanged, AddressOf ActiveMdiChild_PinChanged
+        AddHandler DirectCast(c, _inheritForm).PinChanged, AddressOf ActiveMdiChild_PinChanged
+
         ' The taskbar identifies items by the form's hash code; AddItem, RemoveItem, ActiveItem
         ' and ItemTextChanged must all use the same key.
         uscTaskbar.AddItem(c.Text, c.GetHashCode)
         c.Select()
+    End Sub
+
+    Private Sub ActiveMdiChild_PinChanged(sender As Object, e As EventArgs)
+        shortMenu.loadPinForm()
     End Sub
 
     Private Sub MdiChild_ControlRemoved(ByVal s As Object, ByVal e As ControlEventArgs)

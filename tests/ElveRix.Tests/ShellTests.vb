@@ -261,6 +261,28 @@ Public Class ShellTests
     End Sub
 
     <Fact>
+    Public Sub S07_PinOfARestoredWindowShownInThePanel()
+        Execute("insert into lib_pinform (formid, formname, projectpath) values (90, 'FrmPrinter', 'ElveRix.exe')")
+        Execute("insert into lib_pinlink (pinid, formid, icon) values (90, 90, 'Circulation100')")
+        Dim main = OpenMain()
+        Try
+            Dim f As New FrmPrinter With {.MdiParent = main}
+            f.Show()
+            f.WindowState = FormWindowState.Normal
+            ' The window's own pin, not the header's: the panel follows it.
+            Click(f, "btnPin")
+            Assert.Contains(f.Text, main.shortMenu.Controls.OfType(Of Label).Select(Function(l) l.Text))
+            Click(f, "btnPin")
+            Assert.DoesNotContain(f.Text, main.shortMenu.Controls.OfType(Of Label).Select(Function(l) l.Text))
+        Finally
+            CloseMain(main)
+            Execute("delete from lib_pinrole where pinid=90")
+            Execute("delete from lib_pinlink where pinid=90")
+            Execute("delete from lib_pinform where formid=90")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub S08_PrinterChosenPerPrintType()
         Dim f As New FrmPrinter
         f.Show()
