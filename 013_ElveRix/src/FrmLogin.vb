@@ -505,6 +505,17 @@ Public NotInheritable Class FrmLogin
         End If
     End Sub
 
+    Private Sub FrmLogin_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' Mono's Application.Exit closes and disposes the windows one by one, this hidden login
+        ' first, and stops at the main window's log-out question when it is answered No: the
+        ' disposed login, the application's main form, then broke every drop-down menu (Mono
+        ' gives it as their owner). The main window is asked first, as .NET asks every window
+        ' before it closes any.
+        If e.CloseReason = CloseReason.ApplicationExitCall AndAlso TypeOf PublicVar.MainForm Is FrmMain AndAlso Not PublicVar.MainForm.IsDisposed Then
+            e.Cancel = Not DirectCast(PublicVar.MainForm, FrmMain).AskExit()
+        End If
+    End Sub
+
     Private Sub ptbConnect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ptbConnect.Click
         Dim f As New FrmConnection
         f.ShowDialog()

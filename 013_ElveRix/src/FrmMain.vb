@@ -470,7 +470,21 @@ Public NotInheritable Class FrmMain
 
     End Sub
 
+    Private exitAnswered As Boolean
+
+    ''' <summary>
+    ''' Asks the log-out question of an application exit ahead of Mono's (see FrmLogin's
+    ''' FormClosing), which then closes this window without asking again.
+    ''' </summary>
+    Friend Function AskExit() As Boolean
+        Dim e As New CancelEventArgs
+        FrmMain_Closing(Me, e)
+        exitAnswered = Not e.Cancel
+        Return exitAnswered
+    End Function
+
     Private Sub FrmMain_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
+        If exitAnswered Then Exit Sub
         ' prompt close
         Dim result As Windows.Forms.DialogResult = MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "คุณต้องการออกจากระบบหรือไม่"), "",
                                                                    MessageBoxButtons.YesNo, MessageBoxIcon.Question)

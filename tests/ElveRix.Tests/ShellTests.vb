@@ -408,6 +408,26 @@ Public Class ShellTests
     End Sub
 
     <Fact>
+    Public Sub S12_ExitRefusedAtTheLogOutQuestionKeepsTheLogin()
+        Dim login As New FrmLogin
+        login.Show()
+        login.Hide()
+        Dim main = OpenMain()
+        Try
+            Dim closing As New ComponentModel.CancelEventArgs
+            Answer(Sub() Application.Exit(closing), DialogResult.No)
+            Assert.True(closing.Cancel)
+            ' Mono's exit disposed the hidden login, owner of every drop-down menu, before the
+            ' main window refused.
+            Assert.False(login.IsDisposed)
+            Assert.False(main.IsDisposed)
+        Finally
+            CloseMain(main)
+            login.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub S13_OfflineLoginAndModules()
         Dim login = LoginOnline()
         Assert.True(CBool(Invoke(login, "SetOfflineDatabase")))
