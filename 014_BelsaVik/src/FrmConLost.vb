@@ -18,8 +18,12 @@ Public Class FrmConLost
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
-        ' Ends every form of the program, not only this dialog.
-        Application.Exit()
+        ' Ends every form of the program, not only this dialog, unless one refuses to close. Under
+        ' Mono this dialog's own loop takes the quit message, and the process ended no loop: it
+        ' is ended here.
+        Dim closing As New System.ComponentModel.CancelEventArgs
+        Application.Exit(closing)
+        If Not closing.Cancel Then Environment.Exit(0)
     End Sub
 
     Private Sub btnRetry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRetry.Click
