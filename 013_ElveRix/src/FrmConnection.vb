@@ -127,6 +127,13 @@ Public NotInheritable Class FrmConnection
         dgvConnection_CellClick(Nothing, New DataGridViewCellEventArgs(ColEdit.Index, e.RowIndex))
     End Sub
 
+    Private Sub dgvConnection_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles dgvConnection.CellFormatting
+        ' Mono draws its missing-image cross in an image cell that has no value, where .NET shows
+        ' the column's image: the edit, delete and connect buttons all looked alike.
+        Dim column = TryCast(dgvConnection.Columns(e.ColumnIndex), DataGridViewImageColumn)
+        If column IsNot Nothing AndAlso e.Value Is Nothing Then e.Value = column.Image
+    End Sub
+
     Private Sub dgvConnection_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles dgvConnection.RowPostPaint
         With (dgvConnection.Rows(e.RowIndex))
             ' ColDefault has no data property, so its tick is rebuilt from the hidden ColUsed

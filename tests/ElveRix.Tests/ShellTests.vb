@@ -100,6 +100,8 @@ Public Class ShellTests
             ' Its row paint set the default tick again, which painted the list without end.
             Assert.InRange(paints, 1, 20)
             Assert.True(grid.Columns("ColDB").Width > 50)
+            ' The edit button shows its own image, not Mono's missing-image cross.
+            Assert.Same(DirectCast(grid.Columns("ColEdit"), DataGridViewImageColumn).Image, grid.Rows(0).Cells("ColEdit").FormattedValue)
         Finally
             list.Dispose()
         End Try
