@@ -638,9 +638,10 @@ Public NotInheritable Class FrmReviewFile
         Dim rid As String = dgvRecord.Rows(e.RowIndex).Cells(3).Value.ToString
         Select Case e.ColumnIndex
             Case coldel.Index
-                ' The grid is bound to dtReview, so removing a row here also removes it from the
-                ' table that Save and Save As write. Nothing changes in the database until a save.
-                dgvRecord.Rows.RemoveAt(e.RowIndex)
+                ' The row is deleted from dtReview, the table that Save and Save As write, through
+                ' its DataRowView (Mono's Rows.RemoveAt takes a bound row out of the grid alone).
+                ' Nothing changes in the database until a save.
+                CType(dgvRecord.Rows(e.RowIndex).DataBoundItem, DataRowView).Delete()
                 lblTotal.Text = "Total " & dgvRecord.Rows.Count.ToString("#,##0") & " record(s)"
             Case colview.Index
                 Me.Cursor = Cursors.WaitCursor
