@@ -78,7 +78,9 @@ Partial Class FrmRvfSetCharExp
         'FrmRVFSetCharExp
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        ' At its designed size: Mono measures the default font smaller than 7x16 and shrank it, and its
+        ' button too low for its Thai text, which Mono then leaves undrawn.
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(246, 150)
         Me.Font = New System.Drawing.Font("Tahoma", 9.75!)
         Me.Name = "FrmRVFSetCharExp"
