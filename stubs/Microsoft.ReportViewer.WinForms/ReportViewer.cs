@@ -167,6 +167,12 @@ namespace Microsoft.Reporting.WinForms
                 int last = doc.PrinterSettings.PrintRange == PrintRange.SomePages ? doc.PrinterSettings.ToPage - 1 : _pages.Count - 1;
                 doc.PrintPage += (s, e) =>
                 {
+                    // libgdiplus prints a string at one unit a point, but scales its layout box and
+                    // every shape by the page unit (a hundredth of an inch): a string in a cell
+                    // beyond the first inches fell outside its own box and was lost. In points,
+                    // scaled to hundredths of an inch, both meet.
+                    e.Graphics.PageUnit = GraphicsUnit.Point;
+                    e.Graphics.ScaleTransform(0.72f, 0.72f);
                     _pages.Paint(e.Graphics, page);
                     page++;
                     e.HasMorePages = page <= Math.Min(last, _pages.Count - 1);
