@@ -22,6 +22,7 @@ Partial Class FrmPTMember
         Me.tsbSave = New System.Windows.Forms.ToolStripButton()
         Me.tsbAddUser = New System.Windows.Forms.ToolStripButton()
         Me.tsbCard = New System.Windows.Forms.ToolStripButton()
+        Me.tsbDeleteUser = New System.Windows.Forms.ToolStripButton()
         Me.pnlMember = New System.Windows.Forms.Panel()
         Me.tlpMember = New System.Windows.Forms.TableLayoutPanel()
         Me.pnlPhoto = New System.Windows.Forms.Panel()
@@ -70,7 +71,7 @@ Partial Class FrmPTMember
         '
         'tsMember
         '
-        Me.tsMember.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbSave, Me.tsbAddUser, Me.tsbCard})
+        Me.tsMember.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbSave, Me.tsbAddUser, Me.tsbCard, Me.tsbDeleteUser})
         Me.tsMember.Name = "tsMember"
         Me.tsMember.Dock = System.Windows.Forms.DockStyle.Top
         Me.tsbSave.Image = My.Resources.Resources.Save24
@@ -82,6 +83,9 @@ Partial Class FrmPTMember
         Me.tsbCard.Image = My.Resources.Resources.MemberCard16
         Me.tsbCard.Name = "tsbCard"
         Me.tsbCard.Text = "บัตรสมาชิก"
+        Me.tsbDeleteUser.Image = My.Resources.Resources.GridDelete16
+        Me.tsbDeleteUser.Name = "tsbDeleteUser"
+        Me.tsbDeleteUser.Text = "ลบบัตรสมาชิก"
         '
         'pnlMember
         '
@@ -203,6 +207,8 @@ Partial Class FrmPTMember
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1270, 700)
+        ' Opened as a dialog by other parts (a review file's record), it fits the screen only when centred.
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Name = "FrmPTMember"
         Me.Text = "ข้อมูลสมาชิก"
         Me.pnlBackground.ResumeLayout(False)
@@ -214,6 +220,7 @@ Partial Class FrmPTMember
     Friend WithEvents tsbSave As System.Windows.Forms.ToolStripButton
     Friend WithEvents tsbAddUser As System.Windows.Forms.ToolStripButton
     Friend WithEvents tsbCard As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbDeleteUser As System.Windows.Forms.ToolStripButton
     Friend WithEvents pnlMember As System.Windows.Forms.Panel
     Friend WithEvents tlpMember As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents pnlPhoto As System.Windows.Forms.Panel

@@ -263,6 +263,22 @@ Public Class FrmPTMember
         frm.ShowDialog()
     End Sub
 
+    ''' <summary>Deletes the card of the open tab (UCUser's delete: its checks, userstatus 4) and closes its tab.</summary>
+    Private Sub tsbDeleteUser_Click(sender As Object, e As EventArgs) Handles tsbDeleteUser.Click
+        If tabUsers.SelectedTab Is Nothing Then Exit Sub
+        Dim uc As UCUser = CType(tabUsers.SelectedTab.Controls(0), UCUser)
+        If uc.sUserID = "" Then
+            MessageBox.Show(getMessage("กรุณาระบุผู้ใช้ที่ต้องการลบข้อมูล"), "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+        uc.TsbDeleteUser_Click(sender, e)
+        If New PTUser(uc.sUserID).UserStatus <> 4 Then Exit Sub
+        ' Another tab is shown before the card's is taken out: Mono kept painting the removed index.
+        Dim tp As TabPage = tabUsers.SelectedTab
+        tabUsers.SelectedIndex = If(tabUsers.SelectedIndex > 0, 0, Math.Min(1, tabUsers.TabCount - 1))
+        tabUsers.TabPages.Remove(tp)
+    End Sub
+
     Private Sub btnPhoto_Click(sender As Object, e As EventArgs) Handles btnPhoto.Click
         If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         Dim img As Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(OpenFileDialog1.FileName)))

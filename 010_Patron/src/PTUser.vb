@@ -359,10 +359,12 @@ Public Class PTUser
                 cmt.Transaction = trans
                 Try
 
-                    strSql = "update lib_ptuser set userstatus = :userstatus"
+                    ' status too: a card deleted by a status change (Update) has status 4 as well.
+                    strSql = "update lib_ptuser set userstatus = :userstatus, status = :status"
                     strSql &= " where userid= :userid"
                     cmt.Parameters.Clear()
                     cmt.Parameters.Add(":userstatus", "1")
+                    cmt.Parameters.Add(":status", "1")
                     cmt.Parameters.Add(":userid", Userid)
                     cmt.CommandText = strSql
                     cmt.ExecuteNonQuery()

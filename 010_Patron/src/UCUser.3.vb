@@ -156,7 +156,7 @@ Partial Public Class UCUser
         End If
     End Function
 
-    Private Sub TsbDeleteUser_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Friend Sub TsbDeleteUser_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         If user.Userid <> "" Then
             Dim msg As String = ""
             ' Deletion is refused before the confirmation prompt when AbletoDelete gives a reason.
