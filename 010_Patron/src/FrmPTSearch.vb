@@ -376,7 +376,7 @@ Public Class FrmPTSearch
                         Case KeywordType.FNameLname
                             strSQL = " SELECT  fnamethai, nvl(lnamethai,'-') lnamethai FROM lib_ptofficer o, lib_ptmember m WHERE o.memberid = m.memberid "
                         Case KeywordType.Usercode
-                            strSQL = " SELECT u.usercode FROM lib_ptofficer o, lib_ptmember m , lib_ptuser u WHERE o.memberid = m.memberid and m.memberid = u.memberid and u.usercode is not null "
+                            strSQL = " SELECT u.barcode FROM lib_ptofficer o, lib_ptmember m , lib_ptuser u WHERE o.memberid = m.memberid and m.memberid = u.memberid and u.barcode is not null "
                     End Select
                     dt = db.GetRows(strSQL)
                     Select Case SearchBy
