@@ -2,8 +2,8 @@ Imports System.IO
 Imports BelsaVik.Database
 
 ''' <summary>
-''' Reads an import file (.xlsx/.xls through Excel, .csv/.txt as text in code page 874, the first
-''' row naming the columns), lets the officer match its columns to the patron tables' fields (a
+''' Reads an import file (.xlsx/.xls through Excel, .csv/.txt as UTF-8 text, else code page 874, the
+''' first row naming the columns), lets the officer match its columns to the patron tables' fields (a
 ''' column named as a field is matched at once), and checks each row: a code, a first name and a
 ''' patron type of the chosen group are required, a code stands once in the file, and dates are
 ''' yyyyMMdd. Good rows go to ImportData, the others with their reason to dtImportDataError. New
@@ -87,7 +87,14 @@ Public Class FrmVerifyImport
                     excel.Quit()
                 End Try
             Case Else
-                Dim lines() As String = File.ReadAllLines(filePath, System.Text.Encoding.GetEncoding(874))
+                ' Code page 874, as the import's own lists are written, unless the bytes are UTF-8.
+                Dim bytes() As Byte = File.ReadAllBytes(filePath), text As String
+                Try
+                    text = New System.Text.UTF8Encoding(False, True).GetString(bytes).TrimStart(ChrW(&HFEFF))
+                Catch ex As System.Text.DecoderFallbackException
+                    text = System.Text.Encoding.GetEncoding(874).GetString(bytes)
+                End Try
+                Dim lines() As String = text.Split({vbCrLf, vbLf}, StringSplitOptions.None)
                 Dim sep As Char = If(lines.Length > 0 AndAlso lines(0).Contains(vbTab), CChar(vbTab), ","c)
                 rows.AddRange(From l In lines Where l.Trim <> "" Select l.Split(sep).Select(Function(v) v.Trim.Trim(""""c)).ToArray)
         End Select
