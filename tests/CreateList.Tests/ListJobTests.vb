@@ -35,7 +35,7 @@ Public Class ListJobTests
     Private Function NewTitleList(word As String) As FrmCreateList
         Dim frm As New FrmCreateList(FrmCreateList.ListType.CreateList, CreateListType.Bibliographic, "", "")
         frm.Show()
-        Choose(frm, 0, "ColField", "cmsField_ItemClicked", "Title", 1D)
+        Choose(frm, 0, "ColField", "cmsField_ItemClicked", "Title", 11D)
         Choose(frm, 0, "ColCond", "cmsCond_ItemClicked", "contains", 11S)
         Session.Find(Of DataGridView)(frm, "dgvStatement").Rows(0).Cells("ColValue1").Value = word
         Session.Find(Of ListView)(frm, "lsvGen").Items.Cast(Of ListViewItem).First(Function(i) i.Text = "Title").Checked = True
@@ -216,7 +216,7 @@ Public Class ListJobTests
         ' A second group, joined by "and": the title contains "two".
         Session.Raise(frm, "tsbStatement_Click", Nothing, EventArgs.Empty)
         Choose(frm, 1, "ColBoolean", "cmsBool_ItemClicked", "and")
-        Choose(frm, 1, "ColField", "cmsField_ItemClicked", "Title", 1D)
+        Choose(frm, 1, "ColField", "cmsField_ItemClicked", "Title", 11D)
         Choose(frm, 1, "ColCond", "cmsCond_ItemClicked", "contains", 11S)
         grid.Rows(1).Cells("ColValue1").Value = "two"
         Choose(frm, 1, "ColGroup", "cmsGroup_ItemClicked", "2")
