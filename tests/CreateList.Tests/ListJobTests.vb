@@ -63,12 +63,18 @@ Public Class ListJobTests
         Dim opened As New FrmReviewFile(rvfid)
         Dim records = Session.Find(Of DataGridView)(opened, "dgvRecord").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(CType(r.DataBoundItem, DataRowView)(0))).ToList
         Assert.Equal({bibs(0), bibs(1)}, records.OrderBy(Function(x) x))
+        ' A record removed from the file stays removed once it is saved.
+        Dim recordGrid = Session.Find(Of DataGridView)(opened, "dgvRecord")
+        Session.Raise(opened, "dgvRecord_CellClick", recordGrid, New DataGridViewCellEventArgs(recordGrid.Columns("coldel").Index, records.IndexOf(bibs(0))))
+        Session.Answering("OK", Sub() Session.Raise(opened, "btnRvfSave_Click", Nothing, EventArgs.Empty))
+        Assert.Equal({"1", "1"}, {Scalar("select rvfsumrecord from lib_crlreviewfile where rvfid=:r", New SQLParam(":r", rvfid)),
+                                  Scalar("select count(*) from lib_crlreviewfilerec where rvfid=:r", New SQLParam(":r", rvfid))})
         opened.Dispose()
 
         Dim form = Session.OpenFromMenu(New FrmMenu(True), "mnuReviewFile")
         Dim grid = Session.Find(Of DataGridView)(form, "dgvRvf")
         Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColRvfID").Value) = rvfid)
-        Assert.Equal("2", CStr(row.Cells("ColRvfTotal").Value))
+        Assert.Equal("1", CStr(row.Cells("ColRvfTotal").Value))
         Dim asked = Session.Answering("Yes", Sub() Session.Raise(form, "dgvRvf_CellClick", grid, New DataGridViewCellEventArgs(grid.Columns("ColRvfDel").Index, row.Index)))
         Assert.Single(asked)
         Assert.Equal("0", Scalar("select rvfstatus from lib_crlreviewfile where rvfid=:r", New SQLParam(":r", rvfid)))
@@ -117,6 +123,22 @@ Public Class ListJobTests
         Assert.Equal("2", Scalar("select count(*) from lib_gbdata where gbid=:g and gbpredata='eng' and gbpostdata='eng-x'", New SQLParam(":g", gbid)))
         Session.Raise(command, "btnResult_Click", Nothing, EventArgs.Empty)
         Assert.Equal(2, Session.Find(Of DataGridView)(Session.Find(Of Form)(form, "FrmGbResult"), "dgvSuccess").Rows.Count)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub T03_APatronSearchListsThePatronsCodesAndNames()
+        Dim form = Session.OpenFromMenu(New FrmMenu(False), "mnuGlobalUpdate")
+        Dim search = Session.Find(Of Form)(form, "FrmGbSearch")
+        Dim types = Session.Find(Of ToolStrip)(search, "ToolStrip5").Items.OfType(Of ToolStripComboBox).First
+        types.ComboBox.SelectedValue = types.ComboBox.Items.Cast(Of DataRowView).First(Function(r) CInt(r("typeid")) = 4)("typeid")
+        Choose(search, 0, "ColField", "cmsField_ItemClicked", "User code", 32D)
+        Choose(search, 0, "ColCond", "cmsCond_ItemClicked", "begins with", 9S)
+        Session.Find(Of DataGridView)(search, "dgvStatement").Rows(0).Cells("ColValue1").Value = "P100"
+        Session.Raise(search, "tsbViewCrl_Click", Nothing, EventArgs.Empty)
+        Dim found = CType(Session.Find(Of DataGridView)(search, "dgvCrlRecords").DataSource, DataTable)
+        Assert.Equal({"User code", "First name", "Last name"}, found.Columns.Cast(Of DataColumn).Skip(1).Select(Function(c) c.ColumnName))
+        Assert.Equal({"P1001", "P1002", "P1003"}, found.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("User code"))).OrderBy(Function(c) c))
         form.Close()
     End Sub
 
