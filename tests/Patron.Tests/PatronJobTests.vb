@@ -196,22 +196,35 @@ Public Class PatronJobTests
     End Sub
 
     <Fact>
-    Public Sub ADeletedCardIsRecoveredFromTheList()
-        Dim uid As String = Scalar("select nvl(max(userid),0)+1 from lib_ptuser")
-        db.Execute("insert into lib_ptuser (userid, memberid, barcode, pttypeid, locationid, userstatus, status, locked, priority) values (:u, 1002, :b, 1, 1, 1, 1, 0, 0)",
-                   New SQLParam(":u", uid), New SQLParam(":b", "D" & uid))
-        Assert.True(New Patron.PTUser(uid).Delete())
-        Dim form = Session.OpenFromMenu(menu, "mnuPTRecover")
-        Dim grid = Session.Find(Of DataGridView)(form, "dgvUser")
-        Dim said = Session.Answering("OK", Sub() Session.Raise(form, "tsbRecover_Click", Nothing, EventArgs.Empty))
-        Assert.Contains("โปรดเลือกสมาชิกที่ต้องการกู้คืน", said)
-        Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("colUserid").Value) = uid)
-        row.Cells("colCheck").Value = True
-        Session.Answering("Yes", Sub() Session.Raise(form, "tsbRecover_Click", Nothing, EventArgs.Empty))
-        Assert.Equal("1", Scalar("select userstatus from lib_ptuser where userid = :u", New SQLParam(":u", uid)))
-        Assert.Equal("1", Scalar("select count(*) from lib_ptuserhistory where userid = :u and ptactionid = 5", New SQLParam(":u", uid)))
-        Assert.DoesNotContain(grid.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("colUserid").Value) = uid)
+    Public Sub ACardDeletedInThePatronWindowIsRecoveredFromTheList()
+        ' Two cards of patron 1002: one deleted in the patron window, one by a status change
+        ' (which writes userstatus and status 4).
+        Dim uid As Integer = CInt(Scalar("select nvl(max(userid),0)+1 from lib_ptuser"))
+        For Each card In {uid, uid + 1}
+            db.Execute("insert into lib_ptuser (userid, memberid, barcode, pttypeid, locationid, userstatus, status, locked, priority) values (:u, 1002, :b, 1, 1, :s, :s2, 0, 0)",
+                       New SQLParam(":u", card.ToString), New SQLParam(":b", "D" & card), New SQLParam(":s", If(card = uid, "1", "4")), New SQLParam(":s2", If(card = uid, "1", "4")))
+        Next
+        Dim form As Form = CType(Activator.CreateInstance(GetType(Patron.FrmPTMember)), BelsaVik.ItfPatronUser).getForm(BelsaVik.OpenMode.Update, uid.ToString)
+        form.Show()
+        Application.DoEvents()
+        Dim said = Session.Answering("Yes", Sub() Session.Raise(form, "tsbDeleteUser_Click", Nothing, EventArgs.Empty))
+        Assert.Contains("ลบข้อมูลสมาชิกสำเร็จ", said.Last)
+        Assert.Equal("4", Scalar("select userstatus from lib_ptuser where userid = :u", New SQLParam(":u", uid.ToString)))
+        Assert.DoesNotContain(Session.Find(Of TabControl)(form, "tabUsers").TabPages.Cast(Of TabPage), Function(t) t.Text = "D" & uid)
         form.Close()
+
+        Dim recover = Session.OpenFromMenu(menu, "mnuPTRecover")
+        Dim grid = Session.Find(Of DataGridView)(recover, "dgvUser")
+        said = Session.Answering("OK", Sub() Session.Raise(recover, "tsbRecover_Click", Nothing, EventArgs.Empty))
+        Assert.Contains("โปรดเลือกสมาชิกที่ต้องการกู้คืน", said)
+        For Each row In grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) {uid.ToString, (uid + 1).ToString}.Contains(CStr(r.Cells("colUserid").Value)))
+            row.Cells("colCheck").Value = True
+        Next
+        Session.Answering("Yes", Sub() Session.Raise(recover, "tsbRecover_Click", Nothing, EventArgs.Empty))
+        Assert.Equal("2", Scalar("select count(*) from lib_ptuser where userid in (:a, :b) and userstatus = 1 and status = 1", New SQLParam(":a", uid.ToString), New SQLParam(":b", (uid + 1).ToString)))
+        Assert.Equal("1", Scalar("select count(*) from lib_ptuserhistory where userid = :u and ptactionid = 5", New SQLParam(":u", uid.ToString)))
+        Assert.DoesNotContain(grid.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("colUserid").Value) = uid.ToString)
+        recover.Close()
     End Sub
 
     <Fact>

@@ -90,4 +90,12 @@ Public Class PatronRuleTests
         Assert.Equal("ครั้งที่สอง", Scalar("select m.fnamethai from lib_ptuser u join lib_ptmember m on m.memberid = u.memberid where u.userid = :u", New SQLParam(":u", uid)))
         Assert.Equal("31", Scalar("select userstatus || locked from lib_ptuser where userid = :u", New SQLParam(":u", uid)))
     End Sub
+
+    <Fact>
+    Public Sub AnImportFileInUtf8KeepsItsThaiNames()
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "utf8" & Guid.NewGuid.ToString("N") & ".csv")
+        IO.File.WriteAllText(file, "BARCODE,FNAMETHAI" & vbCrLf & "U1,สมศรี" & vbCrLf, New Text.UTF8Encoding(False))
+        Assert.Equal("สมศรี", Patron.FrmVerifyImport.ReadFile(file).Rows(0)("FNAMETHAI"))
+        IO.File.Delete(file)
+    End Sub
 End Class
