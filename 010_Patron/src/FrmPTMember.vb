@@ -76,8 +76,10 @@ Public Class FrmPTMember
         tabUsers.Visible = withUsers
         tsbAddUser.Visible = withUsers
         tsbCard.Visible = withUsers
+        tsbDeleteUser.Visible = withUsers
         tsbSave.Enabled = (mode <> OpenMode.View)
         tsbAddUser.Enabled = (mode <> OpenMode.View)
+        tsbDeleteUser.Enabled = (mode <> OpenMode.View)
         If Not withUsers Then ClientSize = New Size(ClientSize.Width, pnlMember.Height + tsMember.Height + 40)
     End Sub
 
