@@ -924,11 +924,11 @@ Public Class Circulation
                 Case "9", "29"
                     sucess = Me.Checkout_OtherLib()
                 ' Status 27 is tried against Resource Delivery first when that part is on, and
-                ' against Document Delivery only when it is off.
+                ' against Document Delivery when it is off or no delivery request holds the copy.
                 Case "27"
                     'Check Resource Delivery Request
                     'Check Document Delivery Request
-                    If CirMod.PartRD = True Then
+                    If CirMod.PartRD AndAlso (Not CirMod.PartDD OrElse ResourceDelivery.CurrentRDItemtocheckout(item.itemid, "").Rows.Count > 0) Then
                         Dim dt As DataTable = ResourceDelivery.CurrentRDItemtocheckout(item.itemid, "")
                         ' dtrow holds this patron's RD requests for the item; dtrowz holds
                         ' everyone else's.

@@ -747,8 +747,8 @@ Public Class DDRequest
     End Function
 
     ''' <summary>
-    ''' Same rows as PrintDocumentByGrp, but with the round id instead of its code and without
-    ''' payment data or call number. Returns Nothing after an error.
+    ''' Same rows as PrintDocumentByGrp, with the round id beside its code and without payment
+    ''' data. Returns Nothing after an error.
     ''' </summary>
     Public Function PrintDocumentByDDLocation(DDidLst As List(Of String)) As DataTable
         Dim intMsgNo As Integer = 10
@@ -756,7 +756,7 @@ Public Class DDRequest
         Dim reqidString As String = InParams(DDidLst, reqParams)
         strSQL = "Select l.ddlocationname, g.ddreqgrpid, g.ddreqgrpcode ,g.DDREQGRPSUMCOST,c.checkoutdate, c.duedate ,u.barcode as usercode, fm.fnamethai , fm.lnamethai , "
         strSQL &= " nvl(x.prefixabbnamethai,x.prefixabbnameeng) || nvl(um.fnamethai,um.fnameeng)  || ' ' || nvl(um.lnamethai,um.lnameeng)  as Patronname, "
-        strSQL &= " i.barcode, b.title "
+        strSQL &= " i.barcode, b.title, i.callno "
         strSQL &= "  From LIB_DDREQUESTGROUP g "
         strSQL &= "  Left Join lib_ddrequest r On g.ddreqgrpid = r.ddreqgrpid "
         strSQL &= "  Left Join LIB_circulation c On r.cirid = c.cirid "

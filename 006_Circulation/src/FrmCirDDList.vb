@@ -249,6 +249,10 @@ Partial Public Class FrmCirDDList
             MessageBox.Show(getMessage("กรุณาเลือกรายการ"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
+        LendRequests(rows)
+    End Sub
+
+    Private Sub LendRequests(ByVal rows As List(Of DataGridViewRow))
         Dim done As Integer = 0
         For Each r In rows
             Dim ddid As String = r.Cells("colddid").Value.ToString
@@ -266,6 +270,10 @@ Partial Public Class FrmCirDDList
             MessageBox.Show(getMessage("กรุณาเลือกรายการ"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
+        DeleteRequests(rows)
+    End Sub
+
+    Private Sub DeleteRequests(ByVal rows As List(Of DataGridViewRow))
         Dim reason As String = InputBox(getMessage("โปรดระบุสาเหตุที่ลบ"), getMessage("ลบรายการขอยืม"))
         If reason = "" Then
             MessageBox.Show(getMessage("โปรดระบุสาเหตุที่ลบ"))
@@ -274,6 +282,20 @@ Partial Public Class FrmCirDDList
         If DDRequest.DeleteDD(rows.Select(Function(r) r.Cells("colddid").Value.ToString).ToList, reason) Then
             LoadDDList()
             LoadHistory()
+        End If
+    End Sub
+
+    ''' <summary>The list is read-only: a click ticks a request, or lends or deletes the request of its row.</summary>
+    Private Sub dgvDDList_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvDDList.CellClick
+        If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Exit Sub
+        Dim row = dgvDDList.Rows(e.RowIndex)
+        Dim col = dgvDDList.Columns(e.ColumnIndex)
+        If col Is colcheckreq Then
+            row.Cells(e.ColumnIndex).Value = Not CBool(If(row.Cells(e.ColumnIndex).Value, False))
+        ElseIf col Is colCheckout Then
+            LendRequests(New List(Of DataGridViewRow) From {row})
+        ElseIf col Is colDelete Then
+            DeleteRequests(New List(Of DataGridViewRow) From {row})
         End If
     End Sub
 
