@@ -41,12 +41,35 @@ Partial Public Class FrmCirRDRequestInfo
 
             If requestid <> "" Then
                 ShowRequest()
+            Else
+                ' Opened from the menu: the officer gives the request's code, or scans a copy it
+                ' asks for, and the request shows.
+                CheckDisplay()
+                txtrequestcode.ReadOnly = False
+                txtrequestcode.Select()
             End If
         Catch ex As Exception
 
         Finally
             Cursor = Cursors.Default
         End Try
+    End Sub
+
+    Private Sub txtrequestcode_KeyDown(sender As Object, e As KeyEventArgs) Handles txtrequestcode.KeyDown
+        If e.KeyCode <> Keys.Enter OrElse txtrequestcode.ReadOnly OrElse txtrequestcode.Text.Trim = "" Then Exit Sub
+        Dim reqid As String = ResourceDelivery.Getrequestid(txtrequestcode.Text.Trim)
+        If reqid = "" Then
+            Dim dt As DataTable = ResourceDelivery.GetrequestidByItembarcode(txtrequestcode.Text.Trim)
+            If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then reqid = dt.Rows(0)("requestid").ToString
+        End If
+        If reqid = "" Then
+            MessageBox.Show("ไม่พบ Request code ที่ระบุ", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            txtrequestcode.SelectAll()
+            Exit Sub
+        End If
+        requestid = reqid
+        rd = New ResourceDelivery(requestid)
+        ShowRequest()
     End Sub
 
     Public Sub preparedata()

@@ -131,7 +131,7 @@ Partial Public Class FrmCirRDRequestInfo
                 If SaveAcceptRequest() Then
                     pageChange = True
                     MessageBox.Show("บันทึกข้อมูลเรียบร้อยแล้ว")
-                    Me.DialogResult = Windows.Forms.DialogResult.OK
+                    Saved()
                 End If
             Case 2, 3, 7, 8, 10
                 Me.DialogResult = Windows.Forms.DialogResult.OK
@@ -139,10 +139,16 @@ Partial Public Class FrmCirRDRequestInfo
                 If SaveRequest() Then
                     pageChange = True
                     MessageBox.Show("บันทึกข้อมูลเรียบร้อยแล้ว")
-                    Me.DialogResult = Windows.Forms.DialogResult.OK
+                    Saved()
                 End If
         End Select
 
+    End Sub
+
+    ''' <summary>The dialog closes with OK; the screen opened from the menu shows the request as saved.</summary>
+    Private Sub Saved()
+        Me.DialogResult = Windows.Forms.DialogResult.OK
+        If Not Modal Then ShowRequest()
     End Sub
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
         Me.Close()
@@ -153,7 +159,7 @@ Partial Public Class FrmCirRDRequestInfo
         If MessageBox.Show("ท่านต้องการ reject request ใช่หรือไม่", "", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question) <> Windows.Forms.DialogResult.Yes Then Exit Sub
         If rd.RejectRequest() Then
             pageChange = True
-            Me.DialogResult = Windows.Forms.DialogResult.OK
+            Saved()
         Else
             MessageBox.Show("Reject request ไม่สำเร็จ")
         End If

@@ -502,7 +502,7 @@ Partial Public Class FrmCirRDRequestInfo
                 ' recorded.
                 pageChange = True
                 MessageBox.Show("บันทึกข้อมูลเรียบร้อยแล้ว")
-                Me.DialogResult = Windows.Forms.DialogResult.OK
+                Saved()
             End If
         End If
     End Sub

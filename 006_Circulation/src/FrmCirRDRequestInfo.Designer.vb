@@ -983,6 +983,7 @@ Partial Class FrmCirRDRequestInfo
         '
         'gbpayment
         '
+        Me.gbpayment.AutoSize = True
         Me.gbpayment.BackColor = System.Drawing.Color.WhiteSmoke
         Me.gbpayment.Controls.Add(Me.TableLayoutPanel2)
         Me.gbpayment.Controls.Add(Me.Panel4)
@@ -999,6 +1000,7 @@ Partial Class FrmCirRDRequestInfo
         '
         'TableLayoutPanel2
         '
+        Me.TableLayoutPanel2.AutoSize = True
         Me.TableLayoutPanel2.ColumnCount = 5
         Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
@@ -1063,6 +1065,7 @@ Partial Class FrmCirRDRequestInfo
         'btnPay
         '
         Me.TableLayoutPanel2.SetColumnSpan(Me.btnPay, 4)
+        Me.btnPay.AutoSize = True
         Me.btnPay.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.btnPay.Location = New System.Drawing.Point(3, 69)
         Me.btnPay.Name = "btnPay"
@@ -1165,6 +1168,7 @@ Partial Class FrmCirRDRequestInfo
         '
         'TableLayoutPanel1
         '
+        Me.TableLayoutPanel1.AutoSize = True
         Me.TableLayoutPanel1.BackColor = System.Drawing.Color.WhiteSmoke
         Me.TableLayoutPanel1.ColumnCount = 4
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
