@@ -79,11 +79,12 @@ Public Class FrmCirRDProc
                 cbolocation.ComboBox.DataSource = dtlocation
                 cbolocation.ComboBox.ValueMember = "locationid"
                 cbolocation.ComboBox.DisplayMember = "locationnamethai"
-                cbolocation.ComboBox.SelectedValue = CDec(CurrentLocationid)
             End If
             ' The id 0 row is appended after binding, so it appears at the end of the bound list.
             ' If GetRows returned Nothing, this line throws and the catch reports code 03.55.1.1.
             dtlocation.Rows.Add(0, "ALL Location")
+            ' Chosen after the row is added: under Mono an added row clears the combo's choice.
+            cbolocation.ComboBox.SelectedValue = CDec(CurrentLocationid)
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", formid, 1, "1") & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
