@@ -72,6 +72,12 @@ insert into lib_cirtransactype (cirtransactypeid, cirtransacname) select 3, 'ย
 insert into lib_cirtransactype (cirtransactypeid, cirtransacname) select 4, 'ยกเลิกการจ่าย' from dual where not exists (select 1 from lib_cirtransactype where cirtransactypeid = 4);
 insert into lib_cirtransactype (cirtransactypeid, cirtransacname) select 5, 'จ่ายอื่นๆ' from dual where not exists (select 1 from lib_cirtransactype where cirtransactypeid = 5);
 insert into lib_cirtransactype (cirtransactypeid, cirtransacname) select 6, 'ยกเลิกค่าปรับ' from dual where not exists (select 1 from lib_cirtransactype where cirtransactypeid = 6);
+-- How a lost report was closed (lib_cirinformlost.closetype, as the lost-item screen writes it): the patron
+-- brought a copy (2), paid for the library's copy (3), the copy was found (4), paid otherwise (6), the report
+-- was cancelled (8).
+insert into lib_cirlostitemstatus (lostitemstatusid, lostitemstatusname)
+  select 2, 'สมาชิกซื้อทดแทน' from dual union all select 3, 'ชำระค่าทรัพยากรให้ห้องสมุดจัดซื้อ' from dual union all select 4, 'พบทรัพยากร' from dual
+  union all select 6, 'ชำระอื่นๆ' from dual union all select 8, 'ยกเลิกการแจ้งหาย' from dual;
 
 insert into lib_sendmailtype (mailtypeid, mailtypename, moduleid) select 1, 'แจ้งให้มารับทรัพยากร', 3 from dual where not exists (select 1 from lib_sendmailtype where mailtypeid = 1);
 insert into lib_sendmailtype (mailtypeid, mailtypename, moduleid) select 2, 'แจ้งเตือนค้างส่ง', 3 from dual where not exists (select 1 from lib_sendmailtype where mailtypeid = 2);
@@ -149,8 +155,8 @@ insert into lib_nddreqprocess (reqprocessid, reqprocess, remarkstatus)
   union all select 9, 'In transit to home', 0 from dual union all select 10, 'Delivered at home', 0 from dual
   union all select 11, 'Waiting for member receive', 0 from dual union all select 12, 'In transit to the point', 0 from dual;
 insert into lib_nddprocess (processid, actdetail) select reqprocessid, reqprocess from lib_nddreqprocess;
-insert into lib_nddprocess (processid, actdetail) values (13, 'File being prepared');
-insert into lib_nddprocess (processid, actdetail) values (14, 'File sent');
+insert into lib_nddprocess (processid, actdetail) values (13, 'Received at the point');
+insert into lib_nddprocess (processid, actdetail) values (14, 'Received at the point');
 insert into lib_nddrequesttype (ddreqtypeid, ddreqtype, costrate, maxtotalcost, statusid) values (1, 'ยืมตัวเล่ม', 20, 0, 1);
 insert into lib_nddrequesttype (ddreqtypeid, ddreqtype, costrate, maxtotalcost, statusid) values (2, 'สำเนาเอกสาร', 1, 500, 1);
 insert into lib_nddlocation (locationid, pointdelflag, filedelflag, homedelflag, mainlibflag, shippingcost, duedateflag) values (1, '1', 1, 1, 1, 50, '0');
