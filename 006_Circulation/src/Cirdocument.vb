@@ -27,7 +27,7 @@ Public Class Cirdocument
     ''' </summary>
     Public Sub New(type As String, docDT As DataTable)
         Me.type = type
-        DocDT = docDT
+        Me.DocDT = docDT
 
         CirUtil.TimeServer()
         loadreport()

@@ -28,6 +28,13 @@ Public Class FrmCirWarningRfine
     End Function
     Sub New()
         InitializeComponent()
+        ' The filter table's column widths (Mono reads no table layout settings from resources),
+        ' and free cells for the two controls that the spans beside them cover.
+        For Each w In {60, 110, 40, 270, 10, 130}
+            TableLayoutPanel1.ColumnStyles.Add(New ColumnStyle(SizeType.Absolute, w))
+        Next
+        TableLayoutPanel1.SetCellPosition(btnSearchMember, New TableLayoutPanelCellPosition(5, 1))
+        TableLayoutPanel1.SetCellPosition(pnlfilterdiffdate, New TableLayoutPanelCellPosition(3, 3))
         cbHeader = New DatagridViewCheckBoxHeader
         colrfineCheck.HeaderCell = cbHeader
         ' UCase makes the ORGCODE match case-insensitive.
@@ -48,21 +55,20 @@ Public Class FrmCirWarningRfine
         rbtViewSelected.Checked = True
         If ELNOVIKWarning Then
             warningpath = GetSetting("belsavik3_0", "cirsetting", "CIRWARNRFINE", "")
-
-            ' The value column is pasted into the SQL text as the comparison operator in
-            ' showWarningfineList, so only these three fixed operators may be offered.
-            dtcon = New DataTable
-            dtcon.Columns.Add("display")
-            dtcon.Columns.Add("value")
-            dtcon.Rows.Add("มากกว่า", ">")
-            dtcon.Rows.Add("น้อยกว่า", "<")
-            dtcon.Rows.Add("เท่ากับ", "=")
-            cbocondition.DataSource = dtcon
-            cbocondition.DisplayMember = "display"
-            cbocondition.ValueMember = "value"
-            cbocondition.SelectedIndex = 0
-           
         End If
+
+        ' The value column is pasted into the SQL text as the comparison operator in
+        ' showWarningfineList, so only these three fixed operators may be offered.
+        dtcon = New DataTable
+        dtcon.Columns.Add("display")
+        dtcon.Columns.Add("value")
+        dtcon.Rows.Add("มากกว่า", ">")
+        dtcon.Rows.Add("น้อยกว่า", "<")
+        dtcon.Rows.Add("เท่ากับ", "=")
+        cbocondition.DataSource = dtcon
+        cbocondition.DisplayMember = "display"
+        cbocondition.ValueMember = "value"
+        cbocondition.SelectedIndex = 0
 
     End Sub
     ''' <summary>

@@ -65,6 +65,7 @@ Partial Class FrmCirWarningsetting
         '
         'btnOK
         '
+        Me.btnOK.AutoSize = True
         Me.btnOK.Location = New System.Drawing.Point(120, 63)
         Me.btnOK.Name = "btnOK"
         Me.btnOK.Size = New System.Drawing.Size(73, 26)
@@ -74,6 +75,7 @@ Partial Class FrmCirWarningsetting
         '
         'btnCancel
         '
+        Me.btnCancel.AutoSize = True
         Me.btnCancel.Location = New System.Drawing.Point(198, 63)
         Me.btnCancel.Name = "btnCancel"
         Me.btnCancel.Size = New System.Drawing.Size(73, 26)
