@@ -457,6 +457,7 @@ Partial Public Class FrmCirReturn
     Private Sub tsbPrintreturn_Click(sender As Object, e As EventArgs) Handles tsbPrintreturn.Click
         Dim selectprint As String
         Dim lstcirid As New List(Of String)
+        dgvReturnAll.EndEdit()
         For Each dgvr As DataGridViewRow In dgvReturnAll.Rows
             If CBool(dgvr.Cells("ColReturnallCheck").Value) = True Then
                 lstcirid.Add(dgvr.Cells("ColReturnallCirid").Value.ToString())
