@@ -370,7 +370,7 @@ Public Class Hold
 #Region "A returned or received copy"
     ''' <summary>
     ''' Decides where a copy back at this branch goes. The first active hold on the copy, or on its
-    ''' title, whose pickup branch is here is informed (status 1, inform and expiry dates) and the
+    ''' title when its item class may be held (holdflag 1), whose pickup branch is here is informed (status 1, inform and expiry dates) and the
     ''' copy waits on the hold shelf (status 5, or 26 away from its home branch). A hold to be picked
     ''' up elsewhere sends the copy there (status 11, a transit of type 2). With no hold the copy goes
     ''' to the just-returned shelf (ReturnItemStatus) at home, or back to its home branch (status 10).
@@ -380,9 +380,11 @@ Public Class Hold
         If item.itemid = "" Then Return False
         CirUtil.TimeServer()
         Dim sql = "select * from lib_ciritemhold where holdstatus in ('0','5')"
-        sql &= " and ((holdtype = 0 and itemid = :itemid) or (holdtype = 1 and bibid = :bibid))"
+        sql &= " and ((holdtype = 0 and itemid = :itemid) or (holdtype = 1 and bibid = :bibid"
+        sql &= " and exists (select 1 from lib_itemclass where itemclassid = :itemclassid and holdflag = '1')))"
         sql &= " order by holdtype, queueno, holddate, holdtime"
-        Dim dt = (New DbExecute).GetRows(sql, New SQLParam(":itemid", itemid, OracleDbType.Varchar2, 100), New SQLParam(":bibid", item.BibID, OracleDbType.Varchar2, 100))
+        Dim dt = (New DbExecute).GetRows(sql, New SQLParam(":itemid", itemid, OracleDbType.Varchar2, 100), New SQLParam(":bibid", item.BibID, OracleDbType.Varchar2, 100),
+                                         New SQLParam(":itemclassid", item.itemclassID, OracleDbType.Varchar2, 100))
         If dt Is Nothing Then Return False
         If dt.Rows.Count = 0 Then
             If item.locationID = LibConfig.LocationID Then
