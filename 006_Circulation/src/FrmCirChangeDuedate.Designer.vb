@@ -86,7 +86,6 @@ Partial Class FrmCirChangeDuedate
         'btnSave
         '
         resources.ApplyResources(Me.btnSave, "btnSave")
-        Me.btnSave.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.btnSave.Name = "btnSave"
         '
         'MonthCalendar1

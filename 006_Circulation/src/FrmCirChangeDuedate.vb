@@ -35,9 +35,7 @@ Public Class FrmCirChangeDuedate
         If GetNewDuedate() Then
             Me.DialogResult = Windows.Forms.DialogResult.OK
         Else
-            ' The designer gives btnSave a DialogResult of Cancel, applied before this handler
-            ' runs. Resetting it to None keeps the dialog open so staff can add the missing
-            ' reason.
+            ' None keeps the dialog open so staff can add the missing reason.
             Me.DialogResult = Windows.Forms.DialogResult.None
         End If
     End Sub
@@ -73,7 +71,7 @@ Public Class FrmCirChangeDuedate
         If txtnote.Text <> "" Then
             If e.KeyCode = Keys.Enter Then
                 If MessageBox.Show(getMessage("คุณต้องการบันทึกข้อมูล ใช่หรือไม่?"), "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                    GetNewDuedate()
+                    If GetNewDuedate() Then Me.DialogResult = Windows.Forms.DialogResult.OK
                 End If
             End If
         End If
