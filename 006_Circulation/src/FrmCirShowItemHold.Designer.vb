@@ -77,6 +77,7 @@ Partial Class FrmCirShowItemHold
         Me.dgvHold.Name = "dgvHold"
         Me.dgvHold.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colCheck, Me.colNo, Me.colType, Me.colPatroncode, Me.colPatron, Me.colItem, Me.colTitle, Me.colHolddate, Me.colStatus, Me.colQueue, Me.colExpire, Me.colHoldid})
         Me.colCheck.Name = "colCheck"
+        Me.colCheck.HeaderText = ""
         Me.colCheck.Width = 30
         Me.colNo.Name = "colNo"
         Me.colNo.HeaderText = "No."

@@ -81,6 +81,7 @@ Partial Class FrmCirWarningLost
         Me.dgvLost.Name = "dgvLost"
         Me.dgvLost.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colCheck, Me.colNo, Me.colPatroncode, Me.colPatron, Me.colEmail, Me.colBarcode, Me.colTitle, Me.colInformdate, Me.colDays, Me.colIndex})
         Me.colCheck.Name = "colCheck"
+        Me.colCheck.HeaderText = ""
         Me.colCheck.Width = 30
         Me.colNo.Name = "colNo"
         Me.colNo.HeaderText = "No."

@@ -83,6 +83,7 @@ Partial Class FrmCirWarningOverdue
         Me.dgvOverdue.Name = "dgvOverdue"
         Me.dgvOverdue.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colCheck, Me.colNo, Me.colPatroncode, Me.colPatron, Me.colEmail, Me.colBarcode, Me.colTitle, Me.colDuedate, Me.colDays, Me.colIndex})
         Me.colCheck.Name = "colCheck"
+        Me.colCheck.HeaderText = ""
         Me.colCheck.Width = 30
         Me.colNo.Name = "colNo"
         Me.colNo.HeaderText = "No."
