@@ -171,6 +171,19 @@ Public Class CirJobTests
         Assert.Equal("5", Scalar("select itemstatusid from lib_item where itemid = '6001-1'"))
     End Sub
 
+    <Fact>
+    Public Sub AReserveCopyReturnedPassesOverATitleHold()
+        Lend("6002-2", "1001", 1, 0)
+        db.Execute("insert into lib_ciritemhold (holdid, bibid, userid, holdtype, holdstatus, holddate, holdtime, locationid, queueno) " &
+                   "values (lib_ciritemhold_seq.nextval, '6002', 1002, 1, 0, :today, '100000', :loc, 1)",
+                   New SQLParam(":today", Day(0)), New SQLParam(":loc", BelsaVik.Library.LibConfig.LocationID))
+        Dim ret = Session.OpenFromMenu(menu, "mnuCheckIN")
+        Ask("No", Sub() Enter(ret, "txtbarcode", "CIR0004"))
+        ret.Close()
+        Assert.Equal("0", Scalar("select holdstatus from lib_ciritemhold where bibid = '6002' and userid = 1002"))
+        Assert.Equal("6", Scalar("select itemstatusid from lib_item where itemid = '6002-2'"))
+    End Sub
+
     ''' <summary>An active copy hold of the patron on the item, first in its queue.</summary>
     Private Function HoldOn(itemid As String, userid As String) As String
         Dim holdid = Scalar("select lib_ciritemhold_seq.nextval from dual")
@@ -388,6 +401,7 @@ Public Class CirJobTests
         Ask("Yes", Sub() Raise(form, "btnPayLost_Click", Nothing, EventArgs.Empty))
         Assert.Equal(0, lost.Rows.Count)
         Assert.Equal("2550", Scalar("select sum(paymoney) from lib_cirtransac where cirid = :c and invoiceid is not null", New SQLParam(":c", cirid)))
+        Assert.Contains(Ctl(Of DataGridView)(form, "dgvlosthistory").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("colhiscirid").Value) = cirid)
         form.Close()
     End Sub
 
@@ -438,9 +452,11 @@ Public Class CirJobTests
         Dim ddreqid = RequestDelivery("P1001", "CIR0002", "6001-2")
         Dim form = Session.OpenFromMenu(menu, "mnuDDList")
         Dim requests = Ctl(Of DataGridView)(form, "dgvDDList")
-        requests.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("colddid").Value) = ddreqid).Cells("colcheckreq").Value = True
+        Dim request = requests.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("colddid").Value) = ddreqid)
+        Raise(form, "dgvDDList_CellClick", requests, New DataGridViewCellEventArgs(requests.Columns("colcheckreq").Index, request.Index))
         Ask("Yes", Sub() Raise(form, "tsbCheckout_Click", Nothing, EventArgs.Empty))
         Assert.Equal("2", Scalar("select ddreqstatus from lib_ddrequest where ddreqid = :id", New SQLParam(":id", ddreqid)))
+        Assert.Equal(Scalar("select cirid from lib_circulation where itemid = '6001-2' and returndate is null"), Scalar("select cirid from lib_ddrequest where ddreqid = :id", New SQLParam(":id", ddreqid)))
         Assert.Equal("1", Scalar("select count(*) from lib_circulation where itemid = '6001-2' and userid = 1001 and returndate is null"))
         Dim lent = Ctl(Of DataGridView)(form, "dgvDDProcess")
         lent.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("colddidsend").Value) = ddreqid).Cells("colCheckloc").Value = True
@@ -449,7 +465,10 @@ Public Class CirJobTests
         Assert.Equal("5", Scalar("select ddreqstatus from lib_ddrequest where ddreqid = :id", New SQLParam(":id", ddreqid)))
         Assert.NotEqual("", Scalar("select g.ddreqgrpcode from lib_ddrequest r join lib_ddrequestgroup g on r.ddreqgrpid = g.ddreqgrpid where r.ddreqid = :id", New SQLParam(":id", ddreqid)))
         Assert.Contains(Ctl(Of DataGridView)(form, "dgvRound").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("colrddreqid").Value) = ddreqid)
-        Application.OpenForms.OfType(Of Global.Circulation.FrmCirDoc).Single.Close()
+        Raise(form, "tsbrPrint_Click", Nothing, EventArgs.Empty)
+        Application.DoEvents()
+        Assert.Empty(Session.Errors)
+        For Each doc In Application.OpenForms.OfType(Of Global.Circulation.FrmCirDoc).ToList : doc.Close() : Next
         Dim code = Scalar("select g.ddreqgrpcode from lib_ddrequest r join lib_ddrequestgroup g on r.ddreqgrpid = g.ddreqgrpid where r.ddreqid = :id", New SQLParam(":id", ddreqid))
         AskWithDialog(Of Global.Circulation.FrmCirDDSendResult)(Sub(f)
                                                                     Ctl(Of TextBox)(f, "txtGRPCODE").Text = code
@@ -475,8 +494,20 @@ Public Class CirJobTests
         Raise(form, "tsbPrint_Click", Nothing, EventArgs.Empty)
         Application.OpenForms.OfType(Of Global.Circulation.FrmCirDoc).Single.Close()
         Assert.Contains(Ask("OK", Sub() Raise(form, "tsbSendmail_Click", Nothing, EventArgs.Empty)), Function(m) m.Contains("สำเร็จ 1"))
+        Dim folder = LetterFolder("CIRWARNOVERDUE")
+        Assert.Contains("PDF 1", Ask("OK", Sub() Raise(form, "tsbExportPDF_Click", Nothing, EventArgs.Empty)).Single)
+        Assert.True(IO.File.Exists(IO.Path.Combine(folder, "P1001.pdf")))
         form.Close()
     End Sub
+
+    ''' <summary>An empty folder of its own for the PDF letters, set as the screen's setting of that key.</summary>
+    Private Shared Function LetterFolder(key As String) As String
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "cirletters-" & key)
+        If IO.Directory.Exists(folder) Then IO.Directory.Delete(folder, True)
+        IO.Directory.CreateDirectory(folder)
+        SaveSetting("belsavik3_0", "cirsetting", key, folder)
+        Return folder
+    End Function
 
     <Fact>
     Public Sub PatronsWithLostItemsAreWarned()
@@ -513,6 +544,16 @@ Public Class CirJobTests
         Dim asked = AskWithDialog(Of Global.Circulation.FrmCirSendmail)(Sub(f) Raise(f, "btnSend_Click", Nothing, EventArgs.Empty), "Yes",
                                                                          Sub() Raise(form, "tsbSendmail_Click", Nothing, EventArgs.Empty))
         Assert.DoesNotContain(asked, Function(m) m.Contains("ไม่สำเร็จ"))
+        Dim amount = Ctl(Of TextBox)(form, "txtdatediff")
+        amount.Text = "10"
+        Raise(form, "txtdatediff_KeyDown", amount, New KeyEventArgs(Keys.Enter))
+        For Each r As DataGridViewRow In grid.Rows
+            Assert.True(CDbl(r.Cells("ColSumfine").Value) > 10)
+            r.Cells("colrfineCheck").Value = (CStr(r.Cells("colPatronid").Value) = "1001")
+        Next
+        Dim folder = LetterFolder("CIRWARNRFINE")
+        Assert.Equal("บันทึกไฟล์เรียบร้อยแล้ว", Ask("OK", Sub() Raise(form, "tsbexportpdf_Click", Nothing, EventArgs.Empty)).Single)
+        Assert.True(IO.File.Exists(IO.Path.Combine(folder, "P1001.pdf")))
         form.Close()
     End Sub
 
@@ -542,6 +583,7 @@ Public Class CirJobTests
     Public Sub ADeliveryRequestIsAcceptedPaidLentSentAndReceivedAtItsPoint()
         ResetDeliveryRequest()
         Dim list = Session.OpenFromMenu(menu, "mnuRDreqlist")
+        Raise(list, "tsbRefresh_Click", Nothing, EventArgs.Empty)
         OnDeliveryRequest(list, "Yes", Sub(f) Raise(f, "btnAccept_Click", Nothing, EventArgs.Empty))
         Assert.Equal("4", RequestStep())
         OnDeliveryRequest(list, "Yes", Sub(f)
@@ -572,6 +614,7 @@ Public Class CirJobTests
                       Enter(receive, "txtbarcode", "CIR0008")
                   End Sub)
         Assert.Equal("11", RequestStep())
+        Assert.Equal("Received at the point", Scalar("select p.actdetail from lib_nddreqitem r join lib_nddprocess p on r.rdcurrentprocess = p.processid where r.rditemid = 1"))
         receive.Close()
         list = Session.OpenFromMenu(menu, "mnuRDreqlist")
         OnDeliveryRequest(list, "Yes", Sub(f) Raise(f, "btnUserReceived_Click", Nothing, EventArgs.Empty))
@@ -582,6 +625,18 @@ Public Class CirJobTests
         Ask("OK", Sub() Enter(shelf, "txtBarcode", "CIR0008"))
         Assert.Equal("0", Scalar("select count(*) from lib_cirwaitonshelf where itemid = '6001-3'"))
         shelf.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ARequestOpenedByItsCodeIsAccepted()
+        ResetDeliveryRequest()
+        Dim form = Session.OpenFromMenu(menu, "mnuNewRD")
+        Assert.Contains(Ask("OK", Sub() Enter(form, "txtrequestcode", "RD699999")), Function(m) m.Contains("ไม่พบ Request code"))
+        Enter(form, "txtrequestcode", "RD690001")
+        Ask("OK", Sub() Raise(form, "btnAccept_Click", Nothing, EventArgs.Empty))
+        Assert.Equal("4", RequestStep())
+        Assert.True(Ctl(Of Button)(form, "btnCheckout").Visible)
+        form.Close()
     End Sub
 
     ''' <summary>Checks the item in on the check-in screen; returns the fine charged on the loan.</summary>
