@@ -195,11 +195,11 @@ Partial Class FrmCirShowItem
         Me.TabControl1.Controls.Add(Me.tpHistory)
         Me.tpHistory.Controls.Add(Me.dgvHistory)
         Me.tpHistory.Name = "tpHistory"
-        Me.tpHistory.Text = "tpHistory"
+        Me.tpHistory.Text = "Loan history"
         Me.TabControl1.Controls.Add(Me.tpHold)
         Me.tpHold.Controls.Add(Me.dgvHold)
         Me.tpHold.Name = "tpHold"
-        Me.tpHold.Text = "tpHold"
+        Me.tpHold.Text = "Holds"
         Me.lblResult.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.lblResult.Height = 22
         Me.lblResult.Name = "lblResult"
