@@ -544,13 +544,14 @@ Partial Public Class FrmCirDoc
         Me.Text = getMessage("รายละเอียดการคืนทรัพยากร")
     End Sub
     ''' <summary>
-    ''' docDT must provide patronname, barcode, title, destination and status for each row.
+    ''' docDT must provide patronname, barcode, title, destination and status for each row, and
+    ''' may give a source.
     ''' </summary>
     Sub InTransitItem(ByVal docDT As DataTable)
         Dim ds As New dsCir
         Dim dt As DataTable = ds.Tables("dtintransit")
-        ' The source location is the configured location, the same on every row. Unlike the slips,
-        ' a blank name is not replaced by "-".
+        ' A row's source is its own when docDT gives one (the transit row's source), otherwise the
+        ' configured location. Unlike the slips, a blank name is not replaced by "-".
         Dim source As String = CirUtil.GetLocationName(Library.LibConfig.LocationID)
         Dim printdate As String = CirMod.dateserver.ToString("dd MMM yyyy", System.Threading.Thread.CurrentThread.CurrentUICulture)
         For i As Integer = 0 To docDT.Rows.Count - 1
@@ -560,6 +561,7 @@ Partial Public Class FrmCirDoc
             dr("barcode") = docDT.Rows(i).Item("barcode").ToString
             dr("title") = docDT.Rows(i).Item("title").ToString
             dr("source") = source
+            If docDT.Columns.Contains("source") AndAlso docDT.Rows(i).Item("source").ToString() <> "" Then dr("source") = docDT.Rows(i).Item("source").ToString()
             dr("destination") = docDT.Rows(i).Item("destination").ToString()
             dr("printdate") = printdate
             dr("status") = docDT.Rows(i).Item("status").ToString()

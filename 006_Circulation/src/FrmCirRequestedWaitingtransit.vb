@@ -474,11 +474,16 @@ Public Class FrmCirRequestedWaitingtransit : Inherits BelsaVik._inheritForm : Im
         dt.Columns.Add("title")
         dt.Columns.Add("destination")
         dt.Columns.Add("status")
+        dt.Columns.Add("source")
         For Each drow As DataGridViewRow In dgvIntransit.Rows
             If drow.Cells("colIntrCheck").Value Then
+                ' The source is the one the copy's open transit row names, as the destination is;
+                ' with no such row the slip falls back to this branch.
+                Dim transit As DataRow = RequestItem.FindIntransit(drow.Cells("colIntrItemid").Value.ToString)
+                Dim source As String = If(transit Is Nothing, "", CirUtil.GetLocationName(transit("sourceid").ToString))
                 dt.Rows.Add(drow.Cells("colIntrPatronname").Value.ToString, drow.Cells("colIntrBarcode").Value.ToString,
                             drow.Cells("colIntrTitle").Value.ToString, drow.Cells("colIntrSendtoLoc").Value.ToString,
-                            drow.Cells("colIntrStatus").Value.ToString)
+                            drow.Cells("colIntrStatus").Value.ToString, source)
             End If
         Next
         If dt.Rows.Count = 0 Then

@@ -366,6 +366,27 @@ Public Class CirJobTests
     End Sub
 
     <Fact>
+    Public Sub ATransitSlipNamesTheBranchItsTransitRowSendsFrom()
+        Reset("6003-2")
+        Dim asking = Session.OpenFromMenu(menu, "mnuBorOtherLib")
+        Ask("Yes", Sub()
+                      Enter(asking, "txtPatroncode", "P1001")
+                      Enter(asking, "txtBarcode", "CIR0006")
+                  End Sub)
+        asking.Close()
+        Dim send = Session.OpenFromMenu(menu, "mnuReqWaitingTransit")
+        Ask("OK", Sub() Enter(send, "txtSendbarcode", "CIR0006"))
+        Ctl(Of DataGridView)(send, "dgvIntransit").Rows(0).Cells("colIntrCheck").Value = True
+        Raise(send, "tsbPrintIntransit_Click", Nothing, EventArgs.Empty)
+        Dim slip = Application.OpenForms.OfType(Of Global.Circulation.FrmCirDoc).Single
+        Dim rows = CType(Ctl(Of Microsoft.Reporting.WinForms.ReportViewer)(slip, "ReportViewer1").LocalReport.DataSources(0).Value, DataTable)
+        Assert.Equal(Global.Circulation.CirUtil.GetLocationName("2"), CStr(rows.Rows(0)("source")))
+        Assert.Equal(Global.Circulation.CirUtil.GetLocationName("1"), CStr(rows.Rows(0)("destination")))
+        slip.Close()
+        send.Close()
+    End Sub
+
+    <Fact>
     Public Sub AJustReturnedItemGoesBackOnItsShelfWhenScanned()
         Reset("6001-2")
         db.Execute("update lib_item set itemstatusid = 6 where itemid = '6001-2'")
