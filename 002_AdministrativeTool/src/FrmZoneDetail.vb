@@ -59,7 +59,7 @@ Public NotInheritable Class FrmZoneDetail
         If dt Is Nothing OrElse dt.Rows.Count = 0 Then
             Exit Sub
         End If
-        cmbLocation.SelectedValue = dt(0)("locationid").ToString
+        cmbLocation.SelectedValue = dt(0)("locationid")
         txtName.Text = dt(0)("vtczonename").ToString
         txtDesc.Text = dt(0)("vtczonedescription").ToString
     End Sub

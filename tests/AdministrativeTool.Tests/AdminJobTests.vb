@@ -70,7 +70,7 @@ Public Class AdminJobTests
     End Sub
 
     <Fact>
-    Public Sub AZoneIsAddedOnceAndItsNameMayNotRepeatInTheLocation()
+    Public Sub AZoneIsAddedOnceEditedInItsLocationAndItsNameMayNotRepeatThere()
         Dim name As String = "Zone " & Guid.NewGuid.ToString("N").Substring(0, 6)
         Dim detail As New AdministrativeTool.FrmZoneDetail("1", "")
         detail.Show()
@@ -84,8 +84,18 @@ Public Class AdminJobTests
         Dim said = Session.Answering("OK", Sub() Session.Raise(again, "btnSuccess_Click", Nothing, EventArgs.Empty))
         Assert.Equal({"ชื่อโซนนี้มีอยู่แล้ว"}, said)
         Assert.Equal("1", Scalar("select count(*) from lib_vtczone where lower(vtczonename)=lower(:n)", New SQLParam(":n", name)))
+        ' Edited as the zone list's Edit cell opens it: its location shown, its new name saved.
+        Dim zone As String = Scalar("select vtczoneid from lib_vtczone where vtczonename=:n", New SQLParam(":n", name))
+        Dim edit As New AdministrativeTool.FrmZoneDetail("1", zone)
+        edit.Show()
+        Assert.Equal(1D, Session.Find(Of ComboBox)(edit, "cmbLocation").SelectedValue)
+        Session.Find(Of TextBox)(edit, "txtName").Text = name & " desk"
+        Session.Raise(edit, "btnSuccess_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(DialogResult.OK, edit.DialogResult)
+        Assert.Equal(name & " desk", Scalar("select vtczonename from lib_vtczone where vtczoneid=:z and locationid=1", New SQLParam(":z", zone)))
         detail.Close()
         again.Close()
+        edit.Close()
     End Sub
 
     <Fact>
