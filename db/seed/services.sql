@@ -23,8 +23,9 @@ insert into lib_fileurl (groupname, url, download) values ('Review', 'ftp://127.
 insert into lib_fileurl (groupname, url, download) values ('Category', 'ftp://127.0.0.1/Category', 'http://127.0.0.1/Category');
 insert into lib_fileurl (groupname, url, download) values ('Inventory', 'ftp://127.0.0.1/Inventory', 'http://127.0.0.1/Inventory');
 insert into lib_fileurl (groupname, url, download) values ('Medias', 'ftp://127.0.0.1/Medias', 'http://127.0.0.1/Medias');
--- The server-status page FrmServer opens (its url) is a web page, not an upload folder.
-insert into lib_fileurl (groupname, url, download) values ('Monitor', 'http://127.0.0.1/Monitor/', 'http://127.0.0.1/Monitor/');
+-- The server-status page FrmServer opens (its url) is a web page, not an upload folder
+-- (stubs/files/pages/cgi-bin/monitor.py).
+insert into lib_fileurl (groupname, url, download) values ('Monitor', 'http://127.0.0.1/cgi-bin/monitor.py', 'http://127.0.0.1/cgi-bin/monitor.py');
 insert into lib_fileurl (groupname, url, download) values ('Acquisition', 'ftp://127.0.0.1/Acquisition', 'http://127.0.0.1/Acquisition');
 insert into lib_fileurl (groupname, url, download) values ('Logo', 'ftp://127.0.0.1/Logo', 'http://127.0.0.1/Logo');
 insert into lib_fileurl (groupname, url, download) values ('circulation', 'ftp://127.0.0.1/circulation', 'http://127.0.0.1/circulation');

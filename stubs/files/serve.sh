@@ -5,10 +5,11 @@
 # every mail it receives in the Maildir out/servers/mail (python3-aiosmtpd, port 25), also on the
 # submission port 587 with STARTTLS (stubs/files/mailsink.py).
 mkdir -p out/servers/files out/servers/mail/cur out/servers/mail/new out/servers/mail/tmp
-# The pages the server holds from the start (the news and helpdesk pages of the shell's home window).
+# The pages the server holds from the start (the news and helpdesk pages of the shell's home window)
+# and the server-status page, cgi-bin/monitor.py, that the HTTP side runs as CGI.
 cp -rn stubs/files/pages/. out/servers/files/
 soap_start 21 /usr/bin/python3 -m pyftpdlib -i 127.0.0.1 -p 21 -d out/servers/files -u elverix -P elverix -w
-soap_start 80 /usr/bin/python3 -m http.server --bind 127.0.0.1 --directory out/servers/files 80
+soap_start 80 /usr/bin/python3 -m http.server --cgi --bind 127.0.0.1 --directory out/servers/files 80
 soap_start 25 /usr/bin/python3 -m aiosmtpd -n -l 127.0.0.1:25 -c aiosmtpd.handlers.Mailbox out/servers/mail
 # The certificate of port 587, made once for the names the settings give the host (127.0.0.1,
 # localhost; 127.0.0.1 also as a DNS name, the only kind Mono matches the host against), with a
