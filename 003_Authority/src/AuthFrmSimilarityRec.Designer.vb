@@ -169,7 +169,7 @@ Partial Class AuthFrmSimilarityRec
         '
         'AuthFrmSimilarityRec
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(506, 387)
         Me.Name = "AuthFrmSimilarityRec"

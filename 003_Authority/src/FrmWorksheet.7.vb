@@ -517,6 +517,8 @@ Partial Public Class FrmWorksheet
 
                 'set mode to edit.
                 AuthorityMode = "edit"
+                ' Read back as the edit branch does, so the record's heading, views and tag stand as saved.
+                ReloadAuth()
 
         End Select
 

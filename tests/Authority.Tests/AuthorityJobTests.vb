@@ -101,6 +101,12 @@ Public Class AuthorityJobTests
         Dim id = saved.Rows(0)("authid").ToString
         Assert.Equal("$aField guide", Scalar("select acccontent from lib_authaccessory where authid=:id and acctag='670'", New SQLParam(":id", id)))
         Assert.Equal("1", Scalar("select count(*) from lib_authhistory where authid=:id and authactid=4 and hiscomplete='1'", New SQLParam(":id", id)))
+        ' The record just saved finds its similar records (its heading is read back as saved).
+        Dim similar = NewSubject("$a" & heading.ToUpper & "$xBehavior")
+        Dim listed As New List(Of String)
+        Dialogs.WithDialog(Of Authority.AuthFrmSimilarityRec)(Sub() Session.Raise(worksheet, "btnShowSim_Click", Nothing, EventArgs.Empty),
+            Sub(d) listed.AddRange(Grid(d, "dgvListSubject").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("subject_id").Value))))
+        Assert.Equal({similar}, listed)
         worksheet.Close()
     End Sub
 
