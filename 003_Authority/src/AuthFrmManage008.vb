@@ -365,7 +365,7 @@ Public Class AuthFrmManage008
                 Next
                 ' The menu opens at the editing panel, which sits over the cell being edited
                 ' because EditMode is EditOnEnter.
-                Me.mnuInd.Show(grdData, grdData.EditingPanel.Left, grdData.EditingPanel.Top)
+                Me.mnuInd.Show(grdData, grdData.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Location)
         End Select
     End Sub
 

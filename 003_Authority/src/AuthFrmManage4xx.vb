@@ -170,7 +170,7 @@ Public Class AuthFrmManage4xx
                 For Each dr As DataRow In dt.Rows
                     mnuInd.Items.Add(dr.Item(0).ToString + "  " + dr.Item(1).ToString)
                 Next
-                mnuInd.Show(grdSee, grdSee.EditingPanel.Left, grdSee.EditingPanel.Top)
+                mnuInd.Show(grdSee, grdSee.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Location)
             Case 2
                 grdSee.CurrentRow.Cells.Item(2).ReadOnly = False
                 strSQL = "select INDICATORCODE, DESCRIPTION from LIB_AUTHINDICATOR where(INDICATORNO=2) and (TAGID='" & Replace(AuthorityTag, "'", "''") & "')"
@@ -181,7 +181,7 @@ Public Class AuthFrmManage4xx
                 For Each dr As DataRow In dt.Rows
                     mnuInd.Items.Add(dr.Item(0).ToString + "  " + dr.Item(1).ToString)
                 Next
-                mnuInd.Show(grdSee, grdSee.EditingPanel.Left, grdSee.EditingPanel.Top)
+                mnuInd.Show(grdSee, grdSee.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Location)
             Case 5
                 ' Deletion only marks and hides the row. The row stays in the grid, and OK skips
                 ' it.

@@ -255,7 +255,7 @@ Public Class AuthFrmManage5XX2
                     For Each dr As DataRow In dt.Rows
                         mnuInd.Items.Add(dr.Item(0).ToString & "  " & dr.Item(1).ToString)
                     Next
-                    mnuInd.Show(dgvBroader, dgvBroader.EditingPanel.Left, dgvBroader.EditingPanel.Top)
+                    mnuInd.Show(dgvBroader, dgvBroader.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Location)
                 Case 3
                     dgvBroader.CurrentRow.Cells(3).ReadOnly = False
                     Application.DoEvents()
@@ -269,7 +269,7 @@ Public Class AuthFrmManage5XX2
                     For Each dr As DataRow In dt.Rows
                         mnuInd.Items.Add(dr.Item(0).ToString & "  " & dr.Item(1).ToString)
                     Next
-                    mnuInd.Show(dgvBroader, dgvBroader.EditingPanel.Left, dgvBroader.EditingPanel.Top)
+                    mnuInd.Show(dgvBroader, dgvBroader.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Location)
                 Case 6
                     Dim result As DialogResult = MessageBox.Show("Confirm to detele record", "", MessageBoxButtons.OKCancel, MessageBoxIcon.Question)
                     If result <> Windows.Forms.DialogResult.OK Then Exit Sub
@@ -318,7 +318,7 @@ Public Class AuthFrmManage5XX2
                     For Each dr As DataRow In dt.Rows
                         mnuInd.Items.Add(dr.Item(0).ToString & "  " & dr.Item(1).ToString)
                     Next
-                    mnuInd.Show(dgvNarrower, dgvNarrower.EditingPanel.Left, dgvNarrower.EditingPanel.Top)
+                    mnuInd.Show(dgvNarrower, dgvNarrower.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Location)
                 Case 3
                     dgvNarrower.CurrentRow.Cells(3).ReadOnly = False
                     Application.DoEvents()
@@ -331,7 +331,7 @@ Public Class AuthFrmManage5XX2
                     For Each dr As DataRow In dt.Rows
                         mnuInd.Items.Add(dr.Item(0).ToString & "  " & dr.Item(1).ToString)
                     Next
-                    mnuInd.Show(dgvNarrower, dgvNarrower.EditingPanel.Left, dgvNarrower.EditingPanel.Top)
+                    mnuInd.Show(dgvNarrower, dgvNarrower.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Location)
                 Case 6
                     Dim result As DialogResult = MessageBox.Show("Confirm to detele record", "", MessageBoxButtons.OKCancel, MessageBoxIcon.Question)
                     If result <> Windows.Forms.DialogResult.OK Then Exit Sub
@@ -361,7 +361,7 @@ Public Class AuthFrmManage5XX2
                     For Each dr As DataRow In dt.Rows
                         mnuInd.Items.Add(dr.Item(0).ToString & "  " & dr.Item(1).ToString)
                     Next
-                    mnuInd.Show(dgvRelated, dgvRelated.EditingPanel.Left, dgvRelated.EditingPanel.Top)
+                    mnuInd.Show(dgvRelated, dgvRelated.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Location)
                 Case 3
                     dgvRelated.CurrentRow.Cells(3).ReadOnly = False
                     Application.DoEvents()
@@ -374,7 +374,7 @@ Public Class AuthFrmManage5XX2
                     For Each dr As DataRow In dt.Rows
                         mnuInd.Items.Add(dr.Item(0).ToString & "  " & dr.Item(1).ToString)
                     Next
-                    mnuInd.Show(dgvRelated, dgvRelated.EditingPanel.Left, dgvRelated.EditingPanel.Top)
+                    mnuInd.Show(dgvRelated, dgvRelated.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Location)
                 Case 6
                     Dim result As DialogResult = MessageBox.Show("Confirm to detele record", "", MessageBoxButtons.OKCancel, MessageBoxIcon.Question)
                     If result <> Windows.Forms.DialogResult.OK Then Exit Sub

@@ -167,7 +167,7 @@ Public Class AuthFrmManage5xx
                 For Each dr As DataRow In dt.Rows
                     mnuInd.Items.Add(dr(0).ToString & "  " & dr(1).ToString)
                 Next
-                mnuInd.Show(grdSeeAlso, grdSeeAlso.EditingPanel.Left, grdSeeAlso.EditingPanel.Top)
+                mnuInd.Show(grdSeeAlso, grdSeeAlso.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Location)
             Case 2
                 grdSeeAlso.CurrentRow.Cells(2).ReadOnly = False
                 strSQL = "select INDICATORCODE, DESCRIPTION from LIB_AUTHINDICATOR where(INDICATORNO=2) and (TAGID='" & Replace(AuthorityTag, "'", "''") & "')"
@@ -179,7 +179,7 @@ Public Class AuthFrmManage5xx
                 For Each dr As DataRow In dt.Rows
                     mnuInd.Items.Add(dr(0).ToString & "  " & dr(1).ToString)
                 Next
-                mnuInd.Show(grdSeeAlso, grdSeeAlso.EditingPanel.Left, grdSeeAlso.EditingPanel.Top)
+                mnuInd.Show(grdSeeAlso, grdSeeAlso.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Location)
 
             Case 5 ' Delete column
                 grdSeeAlso.CurrentRow.Cells(5).Value = "-"

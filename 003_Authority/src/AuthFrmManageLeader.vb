@@ -219,7 +219,7 @@ Public Class AuthFrmManageLeader
                     mnuInd.Items.Add(rowDtl(i)(1).ToString())
                 Next
                 ' The menu opens at the editing cell so it lines up with the value being changed.
-                mnuInd.Show(grdData, grdData.EditingPanel.Left, grdData.EditingPanel.Top)
+                mnuInd.Show(grdData, grdData.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Location)
         End Select
     End Sub
 

@@ -130,7 +130,7 @@ Public Class AuthFrmMangeLinkLang
                 For Each Row As DataRow In dt.Rows
                     mnuInd.Items.Add(Row("LANGNAMEENG").ToString)
                 Next
-                mnuInd.Show(grdLinkLang, grdLinkLang.EditingPanel.Left, grdLinkLang.EditingPanel.Top)
+                mnuInd.Show(grdLinkLang, grdLinkLang.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Location)
             ' Column 6 is the delete image column.
             Case 6
                 Dim Result As DialogResult

@@ -33,7 +33,13 @@ Partial Public Class FrmWorksheet
         AuthorityLangName = dr(If(Word_Lang = "en", "LANGNAMEENG", "LANGNAMETHAI")).ToString
     End Sub
 
-    Private Sub tstLeader_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tstLeader.Click
+    ''' <summary>A click in the leader box opens the leader editor: the box's own text box raises the click, as Mono's toolbar
+    ''' host passes none on to the ToolStripTextBox.</summary>
+    Private Sub FrmWorksheet_LeaderClick(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        AddHandler tstLeader.TextBox.Click, AddressOf tstLeader_Click
+    End Sub
+
+    Private Sub tstLeader_Click(ByVal sender As Object, ByVal e As EventArgs)
         Dim frm As New AuthFrmManageLeader(tstLeader.Text)
         If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then tstLeader.Text = frm.ReturnLeaderData
     End Sub

@@ -221,6 +221,8 @@ Partial Public Class FrmWorksheet
                 If frmtemp.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     dgvWorkSheet.CurrentRow.ReadOnly = False
                     dgvWorkSheet.CurrentRow.Cells("Content").Value = frmtemp.ReturnTag.ToString
+                    ' The cell is in edit mode (EditOnEnter): its editor takes the new value, or EndEdit below puts the old one back.
+                    dgvWorkSheet.RefreshEdit()
                 End If
             Case "915" ' Encoding id
 
@@ -245,7 +247,7 @@ Partial Public Class FrmWorksheet
                         Exit Sub
                     End Try
 
-                    mnuInd.Show(dgvWorkSheet, dgvWorkSheet.EditingPanel.Left, dgvWorkSheet.EditingPanel.Top)
+                    mnuInd.Show(dgvWorkSheet, dgvWorkSheet.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Location)
                     dgvWorkSheet.CurrentRow.Cells(1).ReadOnly = True
                 Case 2
                     dgvWorkSheet.CurrentRow.Cells(2).ReadOnly = False
@@ -262,7 +264,7 @@ Partial Public Class FrmWorksheet
                         MessageBox.Show(Alert_Not_Connect_DB, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         Exit Sub
                     End Try
-                    mnuInd.Show(dgvWorkSheet, dgvWorkSheet.EditingPanel.Left, dgvWorkSheet.EditingPanel.Top)
+                    mnuInd.Show(dgvWorkSheet, dgvWorkSheet.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Location)
                     dgvWorkSheet.CurrentRow.Cells(2).ReadOnly = True
             End Select
         End If

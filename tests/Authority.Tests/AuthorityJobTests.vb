@@ -111,6 +111,39 @@ Public Class AuthorityJobTests
     End Sub
 
     <Fact>
+    Public Sub U02_LeaderAnd008OfANewRecordAreSetInTheirEditors()
+        Dim worksheet = Session.OpenFromMenu(menu, "mnuCreateAuth")
+        Dim leader = CType(Session.Find(Of ToolStrip)(worksheet, "ToolStrip2").Items("tstLeader"), ToolStripTextBox)
+        ' A click in the leader box is its text box's click (the one Mono raises); a code is picked
+        ' from the menu its editor opens at the clicked cell.
+        Dialogs.WithDialog(Of Authority.AuthFrmManageLeader)(
+            Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(leader.TextBox, {EventArgs.Empty}),
+            Sub(d)
+                Dim rows = Grid(d, "grdData")
+                Dim status = rows.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("character").Value) = "05")
+                rows.CurrentCell = status.Cells("data")
+                Session.Raise(d, "grdData_CellClick", rows, New DataGridViewCellEventArgs(rows.Columns("data").Index, status.Index))
+                Dim codes = CType(d.GetType.GetProperty("mnuInd", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(d), ContextMenuStrip)
+                Session.Raise(d, "mnuInd_ItemClicked", codes, New ToolStripItemClickedEventArgs(codes.Items.Cast(Of ToolStripItem).First(Function(i) i.Text.StartsWith("c"))))
+                codes.Close()
+                Session.Raise(d, "btnOK_Click", Nothing, EventArgs.Empty)
+            End Sub)
+        Assert.Equal("c", leader.Text.Substring(5, 1))
+        ' The 008 cell is being edited when its editor returns (the worksheet edits on entering a cell).
+        Dim sheet = Grid(worksheet, "dgvWorkSheet")
+        Dim field = sheet.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("TagID").Value) = "008")
+        sheet.CurrentCell = field.Cells("Content")
+        sheet.BeginEdit(False)
+        Dialogs.WithDialog(Of Authority.AuthFrmManage008)(Sub() Session.Raise(worksheet, "dgvWorkSheet_CellClick", sheet, New DataGridViewCellEventArgs(sheet.Columns("Content").Index, field.Index)),
+            Sub(d)
+                Grid(d, "grdData").Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("character").Value) = "11").Cells("realdata").Value = "a"
+                Session.Raise(d, "btnOK_Click", Nothing, EventArgs.Empty)
+            End Sub)
+        Assert.Equal("a", CStr(field.Cells("Content").Value).Substring(11, 1))
+        worksheet.Close()
+    End Sub
+
+    <Fact>
     Public Sub U02_AChangedHeadingIsCarriedIntoItsLinkedBibRecords()
         Dim heading = Unique("Moles")
         Dim id = NewSubject("$a" & heading)
