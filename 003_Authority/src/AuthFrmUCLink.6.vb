@@ -208,7 +208,9 @@ Partial Public NotInheritable Class AuthFrmUCLink : Inherits BelsaVik._inheritFo
             ' Default painting is suppressed, so the background and the content are both painted
             ' by hand. The content is drawn last so the text sits on top of the highlight.
             e.Handled = True
-            e.PaintBackground(e.CellBounds, True)
+            ' The background with the selection's colour, as PaintBackground(bounds, True) gives it (Mono's
+            ' PaintBackground leaves the selection out, and the selected row's text was white on white).
+            e.Paint(e.CellBounds, DataGridViewPaintParts.Background Or DataGridViewPaintParts.Border Or DataGridViewPaintParts.SelectionBackground)
             Keyword = "SEE:"
             If Not String.IsNullOrEmpty(Keyword) Then
                 Dim s As String = e.FormattedValue.ToString()

@@ -480,7 +480,7 @@ Partial Class AuthFrmUCLink
         Me.ToolStripSource.Enabled = False
         Me.ToolStripSource.Items.AddRange(New Object() {"Local library", "UC-TAL"})
         Me.ToolStripSource.Name = "ToolStripSource"
-        Me.ToolStripSource.Size = New System.Drawing.Size(87, 31)
+        Me.ToolStripSource.Size = New System.Drawing.Size(105, 31)
         Me.ToolStripSource.Text = "Source"
         'tspSubjectType
         Me.tspSubjectType.Items.AddRange(New Object() {"Personal Name", "Corporate Name", "Meeting Name", "Uniform Title", "Chronological Term", "Topical Term", "Geographic Name", "Genre/Form"})
@@ -497,7 +497,7 @@ Partial Class AuthFrmUCLink
         Me.ToolStripLabel1.Text = "Search"
         'txtSearchAuth
         Me.txtSearchAuth.Name = "txtSearchAuth"
-        Me.txtSearchAuth.Size = New System.Drawing.Size(250, 31)
+        Me.txtSearchAuth.Size = New System.Drawing.Size(230, 31)
         ' Mono sizes a toolbar text box to its text (an empty one to nothing); its box keeps this width.
         Me.txtSearchAuth.TextBox.MinimumSize = New System.Drawing.Size(Me.txtSearchAuth.Width, 0)
         'ToolStripDropDownButton1
