@@ -46,6 +46,15 @@ insert into lib_authlinktypebib (lnktypeid, bibtag) values ('10', '130');
 insert into lib_authlinktypebib (lnktypeid, bibtag) values ('10', '240');
 insert into lib_authlinktypebib (lnktypeid, bibtag) values ('10', '730');
 insert into lib_authlinktypebib (lnktypeid, bibtag) values ('10', '830');
+-- The bibliographic tags linked above that the cataloguing dictionary (cataloging.sql) lacks: the
+-- link list joins each link to its tag's name and shows none without it.
+insert into lib_bibtag (tagid, tagname, repeatable, canmerge, description) values ('111', 'Main Entry-Meeting Name', '0', '0', 'Main Entry-Meeting Name');
+insert into lib_bibtag (tagid, tagname, repeatable, canmerge, description) values ('130', 'Main Entry-Uniform Title', '0', '0', 'Main Entry-Uniform Title');
+insert into lib_bibtag (tagid, tagname, repeatable, canmerge, description) values ('240', 'Uniform Title', '0', '0', 'Uniform Title');
+insert into lib_bibtag (tagid, tagname, repeatable, canmerge, description) values ('611', 'Subject Added Entry-Meeting Name', '1', '1', 'Subject Added Entry-Meeting Name');
+insert into lib_bibtag (tagid, tagname, repeatable, canmerge, description) values ('630', 'Subject Added Entry-Uniform Title', '1', '1', 'Subject Added Entry-Uniform Title');
+insert into lib_bibtag (tagid, tagname, repeatable, canmerge, description) values ('711', 'Added Entry-Meeting Name', '1', '1', 'Added Entry-Meeting Name');
+insert into lib_bibtag (tagid, tagname, repeatable, canmerge, description) values ('730', 'Added Entry-Uniform Title', '1', '1', 'Added Entry-Uniform Title');
 insert into lib_authlinktypejn (lnktypeid, jntag) values ('10', '130');
 insert into lib_authlinktypejn (lnktypeid, jntag) values ('10', '730');
 insert into lib_authlinktype (lnktypeid, typeid, tagid, tagdetailthai, tagdetaileng) values ('11', '4', '180', 'หัวเรื่องย่อยทั่วไป', 'General subdivision');

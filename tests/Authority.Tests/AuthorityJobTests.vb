@@ -342,6 +342,8 @@ Public Class AuthorityJobTests
         Assert.Equal({"Can not insert the repeat bib tag"}, answers)
         Assert.Equal("10", Scalar("select lnktypeid from lib_authlinktypebib where bibtag='490'"))
         Assert.Contains(Grid(links, "dgvLinkBibTag").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("LnkBibTag").Value) = "490")
+        ' Every link of a heading type is listed (the list shows a link by its tag's name).
+        Assert.Equal(Scalar("select count(*) from lib_authlinktypebib b join lib_authlinktype a on a.lnktypeid=b.lnktypeid where a.typeid<>'4'"), Grid(links, "dgvLinkBibTag").Rows.Count.ToString)
         links.Close()
     End Sub
 
