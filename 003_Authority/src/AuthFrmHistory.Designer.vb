@@ -33,7 +33,7 @@ Partial Class AuthFrmHistory
         'lblTitle
         '
         Me.lblTitle.Size = New System.Drawing.Size(361, 20)
-        Me.lblTitle.Text = "AuthFrmHistory"
+        Me.lblTitle.Text = "ประวัติระเบียน"
         '
         'dgvBibHistory
         '
@@ -135,7 +135,7 @@ Partial Class AuthFrmHistory
         Me.ClientSize = New System.Drawing.Size(606, 318)
         Me.Name = "AuthFrmHistory"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "AuthFrmHistory"
+        Me.Text = "ประวัติระเบียน"
         Me.pnlBackground.ResumeLayout(False)
         CType(Me.dgvBibHistory, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)

@@ -528,7 +528,7 @@ Partial Class AuthFrmLinkTag
         Me.Margin = New System.Windows.Forms.Padding(3, 5, 3, 5)
         Me.MinimumSize = New System.Drawing.Size(175, 123)
         Me.Name = "AuthFrmLinkTag"
-        Me.Text = "AuthFrmLinkTag"
+        Me.Text = "จัดการข้อมูลการเชื่อมโยงรายการหลักฐาน"
         Me.pnlBackground.ResumeLayout(False)
         Me.grpxbLevel1.ResumeLayout(False)
         Me.Panel1.ResumeLayout(False)

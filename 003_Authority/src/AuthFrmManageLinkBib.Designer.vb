@@ -156,7 +156,7 @@ Partial Class AuthFrmManageLinkBib
         Me.ClientSize = New System.Drawing.Size(464, 215)
         Me.Font = New System.Drawing.Font("Tahoma", 9.75!)
         Me.Name = "AuthFrmManageLinkBib"
-        Me.Text = "AuthFrmManageLinkBib"
+        Me.Text = "ข้อมูลการเชื่อมโยงรายการหลักฐาน"
         Me.pnlBackground.ResumeLayout(False)
         Me.pnlBackground.PerformLayout()
         Me.ResumeLayout(False)

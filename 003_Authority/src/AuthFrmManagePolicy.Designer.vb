@@ -210,7 +210,7 @@ Partial Class AuthFrmManagePolicy
         Me.Margin = New System.Windows.Forms.Padding(3, 5, 3, 5)
         Me.MinimumSize = New System.Drawing.Size(175, 123)
         Me.Name = "AuthFrmManagePolicy"
-        Me.Text = "AuthFrmManagePolicy"
+        Me.Text = "จัดการเขตข้อมูล"
         Me.pnlBackground.ResumeLayout(False)
         Me.pnlBackground.PerformLayout()
         Me.ResumeLayout(False)

@@ -189,7 +189,7 @@ Partial Class AuthFrmSearchBibTag
         Me.ClientSize = New System.Drawing.Size(380, 460)
         Me.Font = New System.Drawing.Font("Tahoma", 9.75!)
         Me.Name = "AuthFrmSearchBibTag"
-        Me.Text = "AuthFrmSearchBibTag"
+        Me.Text = "เลือกเขตข้อมูล"
         Me.pnlBackground.ResumeLayout(False)
         Me.pnlBackground.PerformLayout()
         Me.Panel1.ResumeLayout(False)
