@@ -133,13 +133,14 @@ Partial Public Class FrmMainHoldingSearch
     End Sub
 
     ''' <summary>
-    ''' Rows with a Nothing value act as group headings before their entries. The value column is
-    ''' typed SearchFrom so that SelectedValue can be set to a SearchFrom value.
+    ''' Rows with a Nothing value act as group headings before their entries. The value column
+    ''' keeps the SearchFrom values themselves, so that SelectedValue can be set to a SearchFrom
+    ''' value (Mono stores a column typed SearchFrom as Int32, which no SearchFrom value equals).
     ''' </summary>
     Private Sub setKeyType()
         Dim type As New DataTable
         type.Columns.Add("name")
-        type.Columns.Add("value", GetType(BelsaVik.SearchFrom))
+        type.Columns.Add("value", GetType(Object))
         type.Rows.Add(getMessage("สืบค้นคำสำคัญ"), Nothing)
         type.Rows.Add(getMessage("t - ชื่อวารสาร"), BelsaVik.SearchFrom.Title)
         type.Rows.Add(getMessage("s - หัวเรื่อง"), BelsaVik.SearchFrom.Subject)

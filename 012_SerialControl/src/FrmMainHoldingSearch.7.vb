@@ -22,7 +22,7 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
 
         If isBasicSearch Then
             Select Case searchBasic.searchPart.searchType
-                Case SearchFrom.TitleSearch, SearchFrom.ContributorSearch, SearchFrom.SubjectSearch, SearchFrom.CallNumberSearch, _
+                Case SearchFrom.Title, SearchFrom.BibID, SearchFrom.HoldingID, SearchFrom.TitleSearch, SearchFrom.ContributorSearch, SearchFrom.SubjectSearch, SearchFrom.CallNumberSearch, _
                      SearchFrom.ISSNSearch, SearchFrom.ISBNSearch, _
                      SearchFrom.BarcodeSearch, _
                      SearchFrom.OwnerLibrarySearch, SearchFrom.OwnerProvinceSearch, SearchFrom.LocationSearch 'Bibliographic section
@@ -211,7 +211,8 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
     End Sub
 
     Private Sub tgvSearch_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles tgvSearch.CellDoubleClick
-        ' Only column index 1 reacts to a double-click. A RowIndex of -1 is the header row.
+        ' Only column index 1, the heading, reacts to a double-click: it opens a one-holding row's
+        ' check-in. A RowIndex of -1 is the header row.
         If e.ColumnIndex <> 1 Then Exit Sub
         If e.RowIndex = -1 Then Exit Sub
         Dim index As Integer = tgvSearch.CurrentRow.Index
@@ -227,7 +228,7 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
 
         If isBasicSearch Then
             Select Case searchBasic.searchPart.searchType
-                Case SearchFrom.TitleSearch, SearchFrom.ContributorSearch, SearchFrom.SubjectSearch, SearchFrom.CallNumberSearch, _
+                Case SearchFrom.Title, SearchFrom.BibID, SearchFrom.HoldingID, SearchFrom.TitleSearch, SearchFrom.ContributorSearch, SearchFrom.SubjectSearch, SearchFrom.CallNumberSearch, _
                      SearchFrom.ISSNSearch, SearchFrom.ISBNSearch, _
                      SearchFrom.BarcodeSearch, _
                      SearchFrom.OwnerLibrarySearch, SearchFrom.OwnerProvinceSearch, SearchFrom.LocationSearch 'Bibliographic section
@@ -240,7 +241,7 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
 
                     Dim columnName As String = tgvSearch.Columns(e.ColumnIndex).Name
 
-                    If columnName = tgvSearch.Columns("ColEdit").Name Then  'แก้ไข
+                    If columnName = ColKey.Name Then  'แก้ไข
                         Dim frm As New FrmMainCheckin
                         frm.getForm(BibID, HoldID, SerialMode.Editing)
                         frm.MdiParent = PublicVar.MainForm
@@ -269,7 +270,7 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
 
                     Dim columnName As String = tgvSearch.Columns(e.ColumnIndex).Name
 
-                    If columnName = tgvSearch.Columns("ColEdit").Name Then  'แก้ไข
+                    If columnName = ColKey.Name Then  'แก้ไข
                         Dim frm As New FrmMainCheckin
                         frm.getForm(BibID, HoldID, SerialMode.Editing)
                         frm.MdiParent = PublicVar.MainForm
@@ -294,7 +295,7 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
 
             Dim columnName As String = tgvSearch.Columns(e.ColumnIndex).Name
 
-            If columnName = tgvSearch.Columns("ColEdit").Name Then  'แก้ไข
+            If columnName = ColKey.Name Then  'แก้ไข
                 Dim frm As New FrmMainCheckin
                 frm.getForm(BibID, HoldID, SerialMode.Editing)
                 frm.MdiParent = PublicVar.MainForm

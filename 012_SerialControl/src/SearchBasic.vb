@@ -68,7 +68,7 @@ Public Class SearchBasic
         ' Types listed here take the keyword path, which gets a total count and a facet refresh.
         ' Every other type takes the browse path, which sets no total and loads no facets.
         Select Case searchPart.searchType
-            Case BelsaVik.SearchFrom.alpha, BelsaVik.SearchFrom.all, BelsaVik.SearchFrom.author, BelsaVik.SearchFrom.title, BelsaVik.SearchFrom.series, BelsaVik.SearchFrom.subject_all, BelsaVik.SearchFrom.subject_topic, BelsaVik.SearchFrom.subject_corp, BelsaVik.SearchFrom.subject_sername
+            Case BelsaVik.SearchFrom.alpha, BelsaVik.SearchFrom.BibID, BelsaVik.SearchFrom.HoldingID, BelsaVik.SearchFrom.all, BelsaVik.SearchFrom.author, BelsaVik.SearchFrom.title, BelsaVik.SearchFrom.series, BelsaVik.SearchFrom.subject_all, BelsaVik.SearchFrom.subject_topic, BelsaVik.SearchFrom.subject_corp, BelsaVik.SearchFrom.subject_sername
                 searchResult = New List(Of FrmMainHoldingSearch.SearchResult)
                 Dim sqlCmd As FrmMainHoldingSearch.ListSQL = bindingKeyword(pageNo, perpage)
                 ' The count runs before the page query. If the count fails, the method stops with
@@ -191,7 +191,7 @@ Public Class SearchBasic
                     sqlTotal = "select count(distinct A.indexid) from lib_i" & FirstName(searchType) & " A join lib_p" & FirstName(searchType) & " P on A.indexid = P.indexid join (" & listFacet & ") facety on p.bibid=facety.bibid join lib_srlmarcholding H on p.bibid = H.bibid where lower(a.keyword) like lower(:Keyword)" & If(locationID = "0", "", "and locationid=:Location") & " and substr(H.leader, 6, 1)<>'d'"
                     sqlFacet = "select distinct pt.bibid from lib_i" & FirstName(searchType) & " it, lib_p" & FirstName(searchType) & " pt join (" & listFacet & ") facet on pt.bibid=facet.bibid left join lib_srlmarcholding h on pt.bibid=h.bibid where it.indexid=pt.indexid and lower(it.keyword) like lower(:Keyword) " & If(locationID = "0", "", "and h.locationid=:Location")
                 End If
-            Case BelsaVik.SearchFrom.isbn
+            Case BelsaVik.SearchFrom.isbn, BelsaVik.SearchFrom.BibID
                 If listFacet = "" Then
                     ' Only titles with at least one non-deleted holding at the chosen location
                     ' survive "hhit is not null". hit and hhit count that title's holdings.
