@@ -15,6 +15,10 @@ Partial Public Class MCheckin
         Dim selIdx As Integer = tbpCheckin.SelectedIndex
         Dim cond As String
         Dim db As New BelsaVik.Database.DbExecute
+        ' No page is selected while the pages are removed: Mono moves the focus out of a removed
+        ' page's grid to the tab control, which then looked its selected page up among the pages
+        ' already gone (ArgumentOutOfRangeException; the tabs were left blank).
+        tbpCheckin.SelectedIndex = -1
         tbpCheckin.TabPages.Clear()
         CmbGotoPage.Items.Clear()
         Try
