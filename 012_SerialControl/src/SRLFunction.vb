@@ -1859,7 +1859,7 @@ Public Class SRLFunction
             ' today's database date.
             If sp.Length < 2 Then
                 expect = (Format(CDate(tmp), "yyyyMMdd"))
-                strSQL = "update lib_srlcheckin set checkstatus=28, expectdate=:ExpectDate where checkinid=to_number(:ChkID)"
+                strSQL = "update lib_srlcheckin set checkstatus=28, expectdate=:ExpectDate, receivedate=null where checkinid=to_number(:ChkID)"
             Else
                 ' For a previous status of 48, only the status is reset and the expected date is
                 ' left as it is.
@@ -1877,7 +1877,8 @@ Public Class SRLFunction
                     strSQL &= ", note='' "
                 End If
 
-                strSQL &= "where checkinid=to_number(:ChkID)"
+                ' The issue is no longer received, so it keeps no receive date.
+                strSQL &= ", receivedate=null where checkinid=to_number(:ChkID)"
             End If
             ' All three values are offered; NewCommand binds only those the chosen statement uses.
             Comm = NewCommand(strSQL, data.Conn, "ChkID", Chk, "Status", status, "ExpectDate", expect)
