@@ -54,7 +54,38 @@ namespace Oracle.ManagedDataAccess.Client
             s = Functions(s);
             // n + TRUNC(date): days added to a date, the number first.
             s = Regex.Replace(s, @"([\w.]+)\s*\+\s*(ora_trunc_date\((?:[^()]|\([^()]*\))*\))", "$2 + interval ($1) day", I);
-            return Unmask(s, literals);
+            return Unmask(LiteralNames(s, literals), literals);
+        }
+
+        /// <summary>
+        /// An unaliased string literal of a select list: Oracle names its column by the literal's
+        /// text in capitals, quotes included ('COLOR'), which the code reads; MariaDB by the bare text.
+        /// </summary>
+        private static string LiteralNames(string s, List<string> literals)
+        {
+            var items = Regex.Matches(s, @"(?:\bselect\s+(?:distinct\s+)?|,\s*)\u0001(\d+)\u0002(?=\s*(?:,|\bfrom\b))", I);
+            for (int k = items.Count - 1; k >= 0; k--)
+            {
+                var m = items[k];
+                string text = literals[int.Parse(m.Groups[1].Value)];
+                if (text.Length > 32 || text.IndexOfAny(new[] { '"', '\n' }) >= 0) continue;
+                // A list item only where the nearest SELECT before it stands at its own depth of
+                // parentheses, with no opening one or FROM between (not a function's argument).
+                bool item = !m.Value.StartsWith(",");
+                for (int i = m.Index - 1, depth = 0; i >= 0 && !item; i--)
+                {
+                    if (s[i] == ')') depth++;
+                    else if (s[i] == '(' && depth-- == 0) break;
+                    else if (depth == 0 && (i == 0 || !char.IsLetterOrDigit(s[i - 1]) && s[i - 1] != '_'))
+                    {
+                        var word = Regex.Match(s.Substring(i, System.Math.Min(7, s.Length - i)), @"^(select|from)\b", I);
+                        if (word.Success && word.Length == 4) break;
+                        item = word.Success;
+                    }
+                }
+                if (item) s = s.Insert(m.Index + m.Length, " \"" + text.ToUpperInvariant() + "\"");
+            }
+            return s;
         }
 
         /// <summary>Replaces each string literal by a marker, so the rewrites see no quoted text.</summary>
