@@ -464,7 +464,7 @@ Partial Class FrmMainBindlistNew
     '
     Me.bntfind.BackColor = System.Drawing.Color.Transparent
     resources.ApplyResources(Me.bntfind, "bntfind")
-    Me.bntfind.ForeColor = System.Drawing.Color.Transparent
+    Me.bntfind.ForeColor = System.Drawing.SystemColors.ControlText
     Me.bntfind.Name = "bntfind"
     Me.bntfind.UseVisualStyleBackColor = False
     '

@@ -1162,7 +1162,7 @@ Partial Class FrmMainClaim
         '
         Me.BntSclaim.BackColor = System.Drawing.Color.Transparent
         resources.ApplyResources(Me.BntSclaim, "BntSclaim")
-        Me.BntSclaim.ForeColor = System.Drawing.Color.Transparent
+        Me.BntSclaim.ForeColor = System.Drawing.SystemColors.ControlText
         Me.BntSclaim.Name = "BntSclaim"
         Me.BntSclaim.UseVisualStyleBackColor = False
         '

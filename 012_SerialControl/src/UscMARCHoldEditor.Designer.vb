@@ -726,7 +726,7 @@ Partial Class UscMARCHoldEditor
         Me.bntSplit.BackColor = System.Drawing.Color.Transparent
         Me.bntSplit.Cursor = System.Windows.Forms.Cursors.Hand
         Me.bntSplit.FlatAppearance.BorderColor = System.Drawing.Color.WhiteSmoke
-        Me.bntSplit.ForeColor = System.Drawing.Color.Transparent
+        Me.bntSplit.ForeColor = System.Drawing.SystemColors.ControlText
         Me.bntSplit.ImageList = Me.ImageList1
         Me.bntSplit.Name = "bntSplit"
         Me.bntSplit.UseVisualStyleBackColor = False
@@ -743,7 +743,7 @@ Partial Class UscMARCHoldEditor
         Me.BntaddAcqsub.BackColor = System.Drawing.Color.Transparent
         resources.ApplyResources(Me.BntaddAcqsub, "BntaddAcqsub")
         Me.BntaddAcqsub.FlatAppearance.BorderSize = 0
-        Me.BntaddAcqsub.ForeColor = System.Drawing.Color.Transparent
+        Me.BntaddAcqsub.ForeColor = System.Drawing.SystemColors.ControlText
         Me.BntaddAcqsub.Name = "BntaddAcqsub"
         Me.BntaddAcqsub.UseVisualStyleBackColor = False
         '
