@@ -39,7 +39,9 @@ Partial Public NotInheritable Class FrmMainJindxSearch
     Private Sub setKeyType()
         Dim dt As DataTable = New DataTable
         dt.Columns.Add("name")
-        dt.Columns.Add("value", GetType(BelsaVik.SearchFrom))
+        ' The value column keeps the SearchFrom values themselves: Mono stores a column typed
+        ' SearchFrom as Int32, which the SearchFrom value SelectedValue is set to never equals.
+        dt.Columns.Add("value", GetType(Object))
         ' Rows with a Nothing value are group captions, not search types.
         dt.Rows.Add(getMessage("สืบค้นคำสำคัญ"), Nothing)
         dt.Rows.Add(getMessage("t - ชื่อวารสาร"), BelsaVik.SearchFrom.NAME_TITLES)
