@@ -301,6 +301,14 @@ Partial Public NotInheritable Class FrmMainClaim
     End Sub
 
     ''' <summary>
+    ''' The claim's e-mail goes out from its letter: the claim is recorded and its letter opened, whose
+    ''' closing offers the e-mail draft (the button had no handler).
+    ''' </summary>
+    Private Sub BtnSendMail_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnSendMail.Click
+        BntPrintDoc_Click(sender, e)
+    End Sub
+
+    ''' <summary>
     ''' Ticks or clears every row currently loaded in the grid.
     ''' </summary>
     Private Sub chkClaim_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkClaim.CheckedChanged

@@ -497,7 +497,7 @@ Partial Class FrmMainClaim
         Me.BntSplit.BackColor = System.Drawing.Color.Transparent
         resources.ApplyResources(Me.BntSplit, "BntSplit")
         Me.BntSplit.FlatAppearance.BorderSize = 0
-        Me.BntSplit.ForeColor = System.Drawing.SystemColors.Control
+        Me.BntSplit.ForeColor = System.Drawing.SystemColors.ControlText
         Me.BntSplit.ImageList = Me.ImageList1
         Me.BntSplit.Name = "BntSplit"
         Me.BntSplit.UseVisualStyleBackColor = False
