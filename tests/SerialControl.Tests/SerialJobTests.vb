@@ -97,6 +97,84 @@ Public Class SerialJobTests
         search.Close()
     End Sub
 
+    ''' <summary>
+    ''' E01: a Bib ID search keeps its type and finds the journal's holding, and a double-click on a
+    ''' title search's heading opens the holding's check-in.
+    ''' </summary>
+    <Fact>
+    Public Sub TheHoldingsSearchFindsByBibIdAndOpensATitlesHolding()
+        Dim search = Session.OpenFromMenu(menu, "ChnodeNormalCk")
+        Session.Find(Of TabControl)(search, "TabMainHold").SelectedIndex = 1
+        Dim types = Session.Find(Of ComboBox)(search, "cmbType")
+        Dim found = Session.Find(Of DataGridView)(search, "tgvSearch")
+        types.SelectedValue = BelsaVik.SearchFrom.BibID
+        Session.Find(Of TextBox)(search, "txtSearch").Text = "7003"
+        Dim said = Session.Answering("OK", Sub() Session.Raise(search, "btnSearch_Click", search, EventArgs.Empty))
+        Assert.Equal(BelsaVik.SearchFrom.BibID, CType(types.SelectedValue, BelsaVik.SearchFrom))
+        Assert.True(found.Rows.Count > 0, String.Join(" | ", said))
+        Assert.Equal("h00000003", CStr(found.Rows(0).Cells("ColHoldID").Value))
+        types.SelectedValue = BelsaVik.SearchFrom.Title
+        Session.Find(Of TextBox)(search, "txtSearch").Text = "journal"
+        said = Session.Answering("OK", Sub() Session.Raise(search, "btnSearch_Click", search, EventArgs.Empty))
+        Assert.True(found.Rows.Count > 0, String.Join(" | ", said))
+        found.CurrentCell = found.Rows(0).Cells(1)
+        Session.Raise(search, "tgvSearch_CellDoubleClick", found, New DataGridViewCellEventArgs(1, 0))
+        Dim checkin = BelsaVik.PublicVar.MainForm.ActiveMdiChild
+        Assert.IsType(Of SerialControl.FrmMainCheckin)(checkin)
+        Assert.Contains(Session.Find(Of DataGridView)(checkin, "dgvHeader").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells(1).Value) = "7002")
+        checkin.Close()
+        search.Close()
+    End Sub
+
+    ''' <summary>
+    ''' E08, E06: a late issue checked in on the grid and undone is late again without a receive date
+    ''' (so the claims count it), and the grid keeps showing its year after each.
+    ''' </summary>
+    <Fact>
+    Public Sub AnIssueCheckedInAndUndoneIsLateAgainAndTheGridStays()
+        db.Execute("update lib_srlcheckin set checkstatus=30 where checkinid=10")
+        Dim checkin = OpenCheckIn("7002", "h00000001")
+        Dim grid = Session.Find(Of TabPage)(checkin, "T3").Controls.OfType(Of SerialControl.MCheckin).Single
+        Dim years = Session.Find(Of TabControl)(grid, "tbpCheckin")
+        For Each action In {"cmdCheckin_Click", "tsmUndoCheck_Click"}
+            Dim page = Session.Find(Of DataGridView)(years.SelectedTab, "dtgCheck")
+            page.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ColChk").Value) = "10").Cells("ColCID").Value = True
+            page.Focus()
+            Session.Answering("Yes", Sub() Session.Raise(grid, action, Nothing, EventArgs.Empty))
+            Assert.True(years.SelectedTab IsNot Nothing AndAlso years.SelectedTab.Controls(0).Visible, action)
+        Next
+        Assert.Equal({"30", ""}, {Scalar("select checkstatus from lib_srlcheckin where checkinid=10"), Scalar("select receivedate from lib_srlcheckin where checkinid=10")})
+        checkin.Close()
+    End Sub
+
+    ''' <summary>E04: two received issues ticked on the check-in grid are prepared as one bound volume.</summary>
+    <Fact>
+    Public Sub TwoReceivedIssuesArePreparedForBinding()
+        Dim checkin = OpenCheckIn("7002", "h00000001")
+        Dim grid = Session.Find(Of TabPage)(checkin, "T3").Controls.OfType(Of SerialControl.MCheckin).Single
+        Dim page = Session.Find(Of DataGridView)(grid, "dtgCheck")
+        For Each r In page.Rows.Cast(Of DataGridViewRow).Where(Function(x) {"2", "3"}.Contains(CStr(x.Cells("ColChk").Value)))
+            r.Cells("ColCID").Value = True
+        Next
+        Dim said = Session.Answering("OK", Sub() Session.Raise(grid, "smiCreateBind_Click", Nothing, EventArgs.Empty))
+        Dim bind As String = Scalar("select bindid from lib_srlcheckin where checkinid=2")
+        Assert.True(bind <> "", String.Join(" | ", said))
+        Assert.Equal("2", Scalar("select count(*) from lib_srlcheckin where bindid=:b and checkstatus=48", New SQLParam(":b", bind)))
+        Assert.Equal("46", Scalar("select checkstatus from lib_srlcheckin where bindid=:b and issuetype=50", New SQLParam(":b", bind)))
+        checkin.Close()
+    End Sub
+
+    ''' <summary>The check-in window of a holding as cataloguing opens it (ItfMainCheckin), on its grid's tab.</summary>
+    Private Shared Function OpenCheckIn(bib As String, hold As String) As Form
+        Dim asm = GetType(SerialControl.FrmMenu).Assembly
+        Dim checkin = DirectCast(Activator.CreateInstance(asm.GetType(asm.GetName.Name & ".FrmMainCheckin")), BelsaVik.ItfMainCheckin).getForm(bib, hold, BelsaVik.SerialMode.Control)
+        checkin.MdiParent = BelsaVik.PublicVar.MainForm
+        checkin.Show()
+        Session.Find(Of TabControl)(checkin, "TabControl1").SelectedIndex = 2
+        Application.DoEvents()
+        Return checkin
+    End Function
+
     ''' <summary>E02: the ISSN typed at the quick check-in receives the earliest issue still awaited (the late April one).</summary>
     <Fact>
     Public Sub QuickCheckInReceivesTheEarliestAwaitedIssueOfTheIssn()
@@ -140,6 +218,7 @@ Public Class SerialJobTests
         types.SelectedIndex = types.Items.Cast(Of DataRowView).ToList.FindIndex(Function(r) Not IsDBNull(r("value")) AndAlso CInt(r("value")) = BelsaVik.SearchFrom.NAME_JOURNALS)
         Session.Find(Of TextBox)(index, "txtSearch").Text = "นิสัยการอ่าน"
         Session.Raise(index, "btnSearch_Click", Session.Find(Of Button)(index, "btnSearch"), EventArgs.Empty)
+        Assert.Equal(BelsaVik.SearchFrom.NAME_JOURNALS, CType(types.SelectedValue, BelsaVik.SearchFrom))
         Dim found = Session.Find(Of DataGridView)(index, "tgvSearch")
         Assert.Contains(found.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ColKey").Value).Contains("นิสัยการอ่านของนักศึกษา"))
         index.Close()
@@ -206,9 +285,9 @@ Public Class SerialJobTests
 
     ''' <summary>
     ''' E06: the vendor's late June issue is claimed (refused while none is ticked): the letter is built
-    ''' from the branch's claim letter, printed, the e-mail to the vendor sent (refused without a
-    ''' password) through the mail server's port 587 with STARTTLS, and the issue is claimed with a
-    ''' new expected date and found in the claim history.
+    ''' from the branch's claim letter and opened from Send e-mail, printed, the e-mail to the vendor
+    ''' sent (refused without a password) through the mail server's port 587 with STARTTLS, and the
+    ''' issue is claimed with a new expected date and found in the claim history.
     ''' </summary>
     <Fact>
     Public Sub ALateIssueIsClaimedByLetterAndEmail()
@@ -238,7 +317,7 @@ Public Class SerialJobTests
                         said.AddRange(Session.Answering("OK", Sub() Session.Raise(d, "BtnSent_Click", Nothing, EventArgs.Empty)))
                         d.Close()
                     End Sub, Sub() said = Session.Answering("Yes", Sub() Session.Raise(p, "BtnClose_Click", Nothing, EventArgs.Empty)))
-            End Sub, Sub() Session.Raise(claim, "BntPrintDoc_Click", Nothing, EventArgs.Empty))
+            End Sub, Sub() Session.Raise(claim, "BtnSendMail_Click", Nothing, EventArgs.Empty))
         Assert.Contains("Journal of Library Science", letter)
         Assert.Equal("orders@thaijournals.example", mailTo)
         Assert.Contains("กรุณาระบุรหัสผ่านอีเมล์", said)
