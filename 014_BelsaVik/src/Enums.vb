@@ -173,8 +173,8 @@ Public Enum SearchFrom
     ejindex_alpha = 245
     ejindex_kw = 246
     Field = 247
-    FirstSubject = 248
-    FirstTitle = 249
+    FirstSubject = subject_alpha
+    FirstTitle = title_alpha
     FromMenu = 250
     Fulltext = 251
     HoldingCallNoSearch = 252
@@ -189,7 +189,7 @@ Public Enum SearchFrom
     isbn_alpha = 261
     Isbn_Key = 262
     ISBNSearch = 263
-    ISSN = 264
+    ISSN = isbn_alpha
     ISSN2 = 265
     Issn_All = 266
     issn_browse = 267
@@ -309,7 +309,7 @@ Public Enum SearchFrom
     subject_import = 381
     SUBJECT_KEY = subject
     subject_sername = 383
-    subject_topic = 384
+    subject_topic = subject
     SUBJECTA = subject_browse
     SUBJECTH = subject_alpha
     SubjectSearch = 387
