@@ -22,7 +22,7 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
 
         If isBasicSearch Then
             Select Case searchBasic.searchPart.searchType
-                Case SearchFrom.Title, SearchFrom.BibID, SearchFrom.HoldingID, SearchFrom.TitleSearch, SearchFrom.ContributorSearch, SearchFrom.SubjectSearch, SearchFrom.CallNumberSearch, _
+                Case SearchFrom.Title, SearchFrom.Subject, SearchFrom.FirstTitle, SearchFrom.FirstSubject, SearchFrom.BibID, SearchFrom.HoldingID, SearchFrom.ISSN, SearchFrom.TitleSearch, SearchFrom.ContributorSearch, SearchFrom.SubjectSearch, SearchFrom.CallNumberSearch, _
                      SearchFrom.ISSNSearch, SearchFrom.ISBNSearch, _
                      SearchFrom.BarcodeSearch, _
                      SearchFrom.OwnerLibrarySearch, SearchFrom.OwnerProvinceSearch, SearchFrom.LocationSearch 'Bibliographic section
@@ -228,7 +228,7 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
 
         If isBasicSearch Then
             Select Case searchBasic.searchPart.searchType
-                Case SearchFrom.Title, SearchFrom.BibID, SearchFrom.HoldingID, SearchFrom.TitleSearch, SearchFrom.ContributorSearch, SearchFrom.SubjectSearch, SearchFrom.CallNumberSearch, _
+                Case SearchFrom.Title, SearchFrom.Subject, SearchFrom.FirstTitle, SearchFrom.FirstSubject, SearchFrom.BibID, SearchFrom.HoldingID, SearchFrom.ISSN, SearchFrom.TitleSearch, SearchFrom.ContributorSearch, SearchFrom.SubjectSearch, SearchFrom.CallNumberSearch, _
                      SearchFrom.ISSNSearch, SearchFrom.ISBNSearch, _
                      SearchFrom.BarcodeSearch, _
                      SearchFrom.OwnerLibrarySearch, SearchFrom.OwnerProvinceSearch, SearchFrom.LocationSearch 'Bibliographic section
