@@ -199,6 +199,8 @@ Partial Public NotInheritable Class FrmSearch
             ColHit1.DataPropertyName = "hit"
 
             ' set binding
+            ' Mono's grid moves to the old list position, which a shorter new list may not have.
+            BindingSource1.Position = 0
             BindingSource1.DataSource = resultRecord
             BindingSource1.ResetBindings(False)
             ' Mono binds the columns to their DataPropertyName only when the grid's DataSource is set

@@ -448,6 +448,14 @@ Partial Public NotInheritable Class FrmSearch
             End If
         End If
     End Sub
+    Private Sub dgvSearch_CellFormatting(sender As Object, e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dgvSearch.CellFormatting
+        If e.RowIndex = -1 OrElse e.ColumnIndex <> ColKey1.Index OrElse Not isBasicSearch Then Exit Sub
+        ' The rows nodeExpand lists under a heading carry no key: a record shows its title and year,
+        ' an item its barcode.
+        Dim row As SearchResult = dgvSearch.Rows(e.RowIndex).DataBoundItem
+        If row.likeKeyword <> "" Then Exit Sub
+        e.Value = If(row.itemid <> "", row.barcode, row.title & If(row.pubbeyear <> "", " (" & row.pubbeyear & ")", ""))
+    End Sub
     Private Sub dgvSearch_CellPainting(sender As Object, e As System.Windows.Forms.DataGridViewCellPaintingEventArgs) Handles dgvSearch.CellPainting
         On Error GoTo 0
         If e.RowIndex = -1 OrElse e.ColumnIndex <> ColKey1.Index OrElse Not isBasicSearch Then Exit Sub
@@ -461,6 +469,13 @@ Partial Public NotInheritable Class FrmSearch
         e.Handled = True
 
         e.PaintBackground(e.CellBounds, True)
+        ' Mono paints no selection colour here, though PaintContent writes the text in the selection's
+        ' colour (white on white): the selected cell gets its background as .NET paints it.
+        If (e.State And DataGridViewElementStates.Selected) <> 0 Then
+            Using br As New SolidBrush(e.CellStyle.SelectionBackColor)
+                e.Graphics.FillRectangle(br, e.CellBounds.Left, e.CellBounds.Top, e.CellBounds.Width - 1, e.CellBounds.Height - 1)
+            End Using
+        End If
         Dim rect As Rectangle = New Rectangle(e.CellBounds.Left + 2 + row.level * 12, e.CellBounds.Top + 7, 9, 9)
         If row.expand = ExpandedMode.Collapse Then
             e.Graphics.DrawImageUnscaled(My.Resources.Plus, rect)
@@ -468,7 +483,7 @@ Partial Public NotInheritable Class FrmSearch
             e.Graphics.DrawImageUnscaled(My.Resources.Minus, rect)
         End If
 
-        If isKeySearch Then
+        If isKeySearch AndAlso searchBasic.searchPart.searchKey <> "" Then
             ' Only the first line of a multi-line key is searched for highlights.
             Dim mainText As String = e.FormattedValue.ToString().Split(ControlChars.Lf).First()
             Dim bound_text As New Rectangle(e.CellBounds.Left + e.CellStyle.Padding.Left, e.CellBounds.Top, e.CellBounds.Width, e.CellBounds.Height)
