@@ -101,6 +101,7 @@ Partial Class FrmFindUC
         '
         Me.tstSearch.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         resources.ApplyResources(Me.tstSearch, "tstSearch")
+        Me.tstSearch.Control.MinimumSize = New System.Drawing.Size(Me.tstSearch.Width, 0) 'Mono sizes a tool-strip text box by its text, not by its Size
         Me.tstSearch.Margin = New System.Windows.Forms.Padding(4, 0, 1, 0)
         Me.tstSearch.Name = "tstSearch"
         '
@@ -195,6 +196,7 @@ Partial Class FrmFindUC
         'tstPageNo
         '
         resources.ApplyResources(Me.tstPageNo, "tstPageNo")
+        Me.tstPageNo.Control.MinimumSize = New System.Drawing.Size(Me.tstPageNo.Width, 0) 'Mono sizes a tool-strip text box by its text, not by its Size
         Me.tstPageNo.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
         Me.tstPageNo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.tstPageNo.Name = "tstPageNo"

@@ -110,6 +110,7 @@ Partial Class FrmItemGroup
         Me.tstBarcode.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tstBarcode.Name = "tstBarcode"
         Me.tstBarcode.Size = New System.Drawing.Size(150, 27)
+        Me.tstBarcode.Control.MinimumSize = New System.Drawing.Size(Me.tstBarcode.Width, 0) 'Mono sizes a tool-strip text box by its text, not by its Size
         '
         'tsbInsert
         '

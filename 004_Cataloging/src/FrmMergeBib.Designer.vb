@@ -138,6 +138,7 @@ Partial Class FrmMergeBib
         'tstMergeBib
         '
         resources.ApplyResources(Me.tstMergeBib, "tstMergeBib")
+        Me.tstMergeBib.Control.MinimumSize = New System.Drawing.Size(Me.tstMergeBib.Width, 0) 'Mono sizes a tool-strip text box by its text, not by its Size
         Me.tstMergeBib.Name = "tstMergeBib"
         '
         'tsbMergeLoad
@@ -210,6 +211,7 @@ Partial Class FrmMergeBib
         'tstMainBib
         '
         resources.ApplyResources(Me.tstMainBib, "tstMainBib")
+        Me.tstMainBib.Control.MinimumSize = New System.Drawing.Size(Me.tstMainBib.Width, 0) 'Mono sizes a tool-strip text box by its text, not by its Size
         Me.tstMainBib.Name = "tstMainBib"
         '
         'tsbMainLoad

@@ -194,6 +194,7 @@ Partial Class FrmPreCatalog
         '
         Me.tstCurrentPage.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
         resources.ApplyResources(Me.tstCurrentPage, "tstCurrentPage")
+        Me.tstCurrentPage.Control.MinimumSize = New System.Drawing.Size(Me.tstCurrentPage.Width, 0) 'Mono sizes a tool-strip text box by its text, not by its Size
         Me.tstCurrentPage.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.tstCurrentPage.Margin = New System.Windows.Forms.Padding(1, 0, 0, 0)
         Me.tstCurrentPage.Name = "tstCurrentPage"
