@@ -49,4 +49,9 @@ Module FixedFieldGrid
         Return (From c In codes Where c.TagID = tag AndAlso (c.Material = "" OrElse c.Material = material) AndAlso c.Position = pos AndAlso c.Code <> ""
                 Select New ToolStripMenuItem(c.Code & " - " & c.CodeDesc)).ToArray
     End Function
+    ''' <summary>Where a code menu or picker opens: below the current cell (Mono's DataGridView has no EditingPanel).</summary>
+    Public Function belowCell(ByVal grid As DataGridView) As Point
+        Dim cell As Rectangle = grid.GetCellDisplayRectangle(grid.CurrentCell.ColumnIndex, grid.CurrentCell.RowIndex, False)
+        Return New Point(cell.Left, cell.Bottom)
+    End Function
 End Module

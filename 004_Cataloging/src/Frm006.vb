@@ -223,7 +223,7 @@ Public NotInheritable Class Frm006
         Me.cmsCode.Items.AddRange((From c In mngFile.Data.CodePosition Where c.TagID = "006" AndAlso (c.Material = "" OrElse c.Material = mAbbr) AndAlso c.Position = CStr(Me.dgvData.CurrentRow.Cells(Me.ColPos.Name).Value) Select New ToolStripMenuItem(c.Code & " - " & c.CodeDesc)).ToArray)
 
         ' The menu opens just below the cell being edited.
-        Me.cmsCode.Show(Me.dgvData, Me.dgvData.EditingPanel.Left, Me.dgvData.EditingPanel.Top + Me.dgvData.EditingPanel.Height)
+        Me.cmsCode.Show(Me.dgvData, FixedFieldGrid.belowCell(Me.dgvData))
     End Sub
 
     Private Sub cmsCode_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles cmsCode.Opening
@@ -263,7 +263,7 @@ Public NotInheritable Class Frm006
                                         Me.dgvData.RefreshEdit()
                                     End Sub
 
-        popup.Show(Me.dgvData, Me.dgvData.EditingPanel.Left, Me.dgvData.EditingPanel.Top + Me.dgvData.EditingPanel.Height)
+        popup.Show(Me.dgvData, FixedFieldGrid.belowCell(Me.dgvData))
     End Sub
 
     Private Sub BK07_10(ByVal data As String)
@@ -275,7 +275,7 @@ Public NotInheritable Class Frm006
                                         Me.dgvData.RefreshEdit()
                                     End Sub
 
-        popup.Show(Me.dgvData, Me.dgvData.EditingPanel.Left, Me.dgvData.EditingPanel.Top + Me.dgvData.EditingPanel.Height)
+        popup.Show(Me.dgvData, FixedFieldGrid.belowCell(Me.dgvData))
     End Sub
 
     Private Sub CR08_10(ByVal data As String)
@@ -287,7 +287,7 @@ Public NotInheritable Class Frm006
                                         Me.dgvData.RefreshEdit()
                                     End Sub
 
-        popup.Show(Me.dgvData, Me.dgvData.EditingPanel.Left, Me.dgvData.EditingPanel.Top + Me.dgvData.EditingPanel.Height)
+        popup.Show(Me.dgvData, FixedFieldGrid.belowCell(Me.dgvData))
     End Sub
 
     Private Sub MU07_12(ByVal data As String)
@@ -299,7 +299,7 @@ Public NotInheritable Class Frm006
                                         Me.dgvData.RefreshEdit()
                                     End Sub
 
-        popup.Show(Me.dgvData, Me.dgvData.EditingPanel.Left, Me.dgvData.EditingPanel.Top + Me.dgvData.EditingPanel.Height)
+        popup.Show(Me.dgvData, FixedFieldGrid.belowCell(Me.dgvData))
     End Sub
 
     Private Sub MU13_14(ByVal data As String)
@@ -311,7 +311,7 @@ Public NotInheritable Class Frm006
                                         Me.dgvData.RefreshEdit()
                                     End Sub
 
-        popup.Show(Me.dgvData, Me.dgvData.EditingPanel.Left, Me.dgvData.EditingPanel.Top + Me.dgvData.EditingPanel.Height)
+        popup.Show(Me.dgvData, FixedFieldGrid.belowCell(Me.dgvData))
     End Sub
 
     Private Sub MP01_04(ByVal data As String)
@@ -323,7 +323,7 @@ Public NotInheritable Class Frm006
                                         Me.dgvData.RefreshEdit()
                                     End Sub
 
-        popup.Show(Me.dgvData, Me.dgvData.EditingPanel.Left, Me.dgvData.EditingPanel.Top + Me.dgvData.EditingPanel.Height)
+        popup.Show(Me.dgvData, FixedFieldGrid.belowCell(Me.dgvData))
     End Sub
 
     Private Sub MP16_17(ByVal data As String)
@@ -335,7 +335,7 @@ Public NotInheritable Class Frm006
                                         Me.dgvData.RefreshEdit()
                                     End Sub
 
-        popup.Show(Me.dgvData, Me.dgvData.EditingPanel.Left, Me.dgvData.EditingPanel.Top + Me.dgvData.EditingPanel.Height)
+        popup.Show(Me.dgvData, FixedFieldGrid.belowCell(Me.dgvData))
     End Sub
 
     Private Sub VM01_03(ByVal data As String)
@@ -347,7 +347,7 @@ Public NotInheritable Class Frm006
                                         Me.dgvData.RefreshEdit()
                                     End Sub
 
-        popup.Show(Me.dgvData, Me.dgvData.EditingPanel.Left, Me.dgvData.EditingPanel.Top + Me.dgvData.EditingPanel.Height)
+        popup.Show(Me.dgvData, FixedFieldGrid.belowCell(Me.dgvData))
     End Sub
 
 #End Region

@@ -187,7 +187,7 @@ Public NotInheritable Class Frm007
         cmsCode.Items.Clear()
         cmsCode.Items.AddRange(mngFile.Data.CodePosition.Where(Function(c) c.TagID = "007" AndAlso (c.Material = "" OrElse c.Material = mCate) AndAlso c.Position = CStr(dgvData.CurrentRow.Cells(ColPos.Name).Value)) _
             .Select(Function(c) New ToolStripMenuItem(c.Code & " - " & c.CodeDesc)).ToArray)
-        cmsCode.Show(dgvData, dgvData.EditingPanel.Left, dgvData.EditingPanel.Top + dgvData.EditingPanel.Height)
+        cmsCode.Show(dgvData, FixedFieldGrid.belowCell(dgvData))
     End Sub
     Private Sub cmsCode_Opening(sender As System.Object, e As System.ComponentModel.CancelEventArgs) Handles cmsCode.Opening
         ' Preselects the entry whose text equals the cell, which only matches when the cell holds
@@ -220,7 +220,7 @@ Public NotInheritable Class Frm007
                                   dgvData.CurrentRow.Cells(ColData.Name).Value = value
                                   dgvData.RefreshEdit()
                               End Sub
-        pp.Show(dgvData, dgvData.EditingPanel.Left, dgvData.EditingPanel.Top + dgvData.EditingPanel.Height)
+        pp.Show(dgvData, FixedFieldGrid.belowCell(dgvData))
     End Sub
     Private Sub F03_04(data As String)
         Dim c As New Usc007FBrailleClass(data)
@@ -229,7 +229,7 @@ Public NotInheritable Class Frm007
                                   dgvData.CurrentRow.Cells(ColData.Name).Value = value
                                   dgvData.RefreshEdit()
                               End Sub
-        pp.Show(dgvData, dgvData.EditingPanel.Left, dgvData.EditingPanel.Top + dgvData.EditingPanel.Height)
+        pp.Show(dgvData, FixedFieldGrid.belowCell(dgvData))
     End Sub
     Private Sub F06_08(data As String)
         Dim c As New Usc007FBrailleMusic(data)
@@ -238,7 +238,7 @@ Public NotInheritable Class Frm007
                                   dgvData.CurrentRow.Cells(ColData.Name).Value = value
                                   dgvData.RefreshEdit()
                               End Sub
-        pp.Show(dgvData, dgvData.EditingPanel.Left, dgvData.EditingPanel.Top + dgvData.EditingPanel.Height)
+        pp.Show(dgvData, FixedFieldGrid.belowCell(dgvData))
     End Sub
     Private Sub H06_08(data As String)
         Dim c As New Usc007HReduction(data)
@@ -247,7 +247,7 @@ Public NotInheritable Class Frm007
                                   dgvData.CurrentRow.Cells(ColData.Name).Value = value
                                   dgvData.RefreshEdit()
                               End Sub
-        pp.Show(dgvData, dgvData.EditingPanel.Left, dgvData.EditingPanel.Top + dgvData.EditingPanel.Height)
+        pp.Show(dgvData, FixedFieldGrid.belowCell(dgvData))
     End Sub
     Private Sub M17_22(data As String)
         Dim c As New Usc007MFilmDate(data)
@@ -256,7 +256,7 @@ Public NotInheritable Class Frm007
                                   dgvData.CurrentRow.Cells(ColData.Name).Value = value
                                   dgvData.RefreshEdit()
                               End Sub
-        pp.Show(dgvData, dgvData.EditingPanel.Left, dgvData.EditingPanel.Top + dgvData.EditingPanel.Height)
+        pp.Show(dgvData, FixedFieldGrid.belowCell(dgvData))
     End Sub
 #End Region
 

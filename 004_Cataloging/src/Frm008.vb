@@ -62,13 +62,13 @@ Public NotInheritable Class Frm008
                                            dgvData.CurrentRow.Cells(ColData.Name).Value = value
                                            dgvData.RefreshEdit()
                                        End Sub
-            popup.Show(dgvData, dgvData.EditingPanel.Left, dgvData.EditingPanel.Top + dgvData.EditingPanel.Height)
+            popup.Show(dgvData, FixedFieldGrid.belowCell(dgvData))
             Exit Sub
         End If
         If dgvData.CurrentRow.Cells(ColData.Name).Style.BackColor = Color.LightGray Then Exit Sub
         cmsCode.Items.Clear()
         cmsCode.Items.AddRange(FixedFieldGrid.menuItems(dgvData, mngFile.Data.CodePosition, "008", mAbbr))
-        cmsCode.Show(dgvData, dgvData.EditingPanel.Left, dgvData.EditingPanel.Top + dgvData.EditingPanel.Height)
+        cmsCode.Show(dgvData, FixedFieldGrid.belowCell(dgvData))
     End Sub
 
     Private Sub cmsCode_ItemClicked(ByVal sender As Object, ByVal e As ToolStripItemClickedEventArgs) Handles cmsCode.ItemClicked

@@ -45,7 +45,7 @@ Public NotInheritable Class FrmLeader
         If dgvData.CurrentRow.Cells(ColData.Name).Style.BackColor = Color.LightGray Then Exit Sub
         cmsCode.Items.Clear()
         cmsCode.Items.AddRange(FixedFieldGrid.menuItems(dgvData, mngFile.Data.CodePosition, "000", ""))
-        cmsCode.Show(dgvData, dgvData.EditingPanel.Left, dgvData.EditingPanel.Top + dgvData.EditingPanel.Height)
+        cmsCode.Show(dgvData, FixedFieldGrid.belowCell(dgvData))
     End Sub
 
     Private Sub cmsCode_ItemClicked(ByVal sender As Object, ByVal e As ToolStripItemClickedEventArgs) Handles cmsCode.ItemClicked

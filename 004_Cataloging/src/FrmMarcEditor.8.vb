@@ -134,6 +134,8 @@ Partial Public NotInheritable Class FrmMarcEditor
                 AddTag(tmpForm.TagID, tmpForm.Indicator1, tmpForm.Indicator2, "", "", dgvWorkSheet.Rows.Count)
                 Dim row As DataGridViewRow = (From r As DataGridViewRow In dgvWorkSheet.Rows Where CStr(r.Cells(ColTag.Name).Value) = tmpForm.TagID).FirstOrDefault
                 If row IsNot Nothing Then
+                    ' Made current as a click would (the handler ends by selecting the current row).
+                    dgvWorkSheet.CurrentCell = row.Cells(ColData.Index)
                     dgvWorkSheet_CellClick(dgvWorkSheet, New DataGridViewCellEventArgs(ColData.Index, row.Index))
                 End If
             Else

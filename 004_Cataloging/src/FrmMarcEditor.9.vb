@@ -153,7 +153,7 @@ Partial Public NotInheritable Class FrmMarcEditor
                                            Select New ToolStripButton(r.IndicatorCode & " " & r.Description)).ToArray)
 
                     mnuInd.PerformLayout()
-                    mnuInd.Show(dgvWorkSheet, dgvWorkSheet.EditingPanel.Left, dgvWorkSheet.EditingPanel.Top)
+                    mnuInd.Show(dgvWorkSheet, FixedFieldGrid.belowCell(dgvWorkSheet))
                 Case ColInd2.Name
                     mnuInd.Items.Clear()
                     If (From x As BelsaVik.CatData.BibIndicatorRow In mngfile.Data.BibIndicator Where x.Tag = curRow.Cells(ColTag.Name).Value).Any = False Then
@@ -162,7 +162,7 @@ Partial Public NotInheritable Class FrmMarcEditor
                     mnuInd.Items.AddRange((From r As BelsaVik.CatData.BibIndicatorRow In mngfile.Data.BibIndicator Where r.Tag = curRow.Cells(ColTag.Name).Value AndAlso r.Ind = "2" _
                                            Select New ToolStripButton(r.IndicatorCode & " " & r.Description)).ToArray)
                     mnuInd.PerformLayout()
-                    mnuInd.Show(dgvWorkSheet, dgvWorkSheet.EditingPanel.Left, dgvWorkSheet.EditingPanel.Top)
+                    mnuInd.Show(dgvWorkSheet, FixedFieldGrid.belowCell(dgvWorkSheet))
             End Select
         End If
         dgvWorkSheet.CurrentRow.Selected = True

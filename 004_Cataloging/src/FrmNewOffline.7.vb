@@ -260,7 +260,7 @@ Partial Public NotInheritable Class FrmNewOffline
                     mnuInd.Items.Add(ix.IndicatorCode & " " & ix.Description)
                 Next
 
-                mnuInd.Show(dgvWorkSheet, dgvWorkSheet.EditingPanel.Left, dgvWorkSheet.EditingPanel.Top)
+                mnuInd.Show(dgvWorkSheet, FixedFieldGrid.belowCell(dgvWorkSheet))
                 ' The cell is read-only again straight away. The menu handler still works because
                 ' it sets Value in code, which ReadOnly does not block.
                 row.Cells(ColInd1.Name).ReadOnly = True
@@ -279,7 +279,7 @@ Partial Public NotInheritable Class FrmNewOffline
                     mnuInd.Items.Add(ix.IndicatorCode & " " & ix.Description)
                 Next
 
-                mnuInd.Show(dgvWorkSheet, dgvWorkSheet.EditingPanel.Left, dgvWorkSheet.EditingPanel.Top)
+                mnuInd.Show(dgvWorkSheet, FixedFieldGrid.belowCell(dgvWorkSheet))
                 row.Cells(ColInd2.Name).ReadOnly = True
         End Select
     End Sub
