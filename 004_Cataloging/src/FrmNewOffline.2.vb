@@ -14,6 +14,9 @@ Partial Public Class FrmNewOffline
         Dim item As TableLayoutPanel
         For Each item In ctl
             item.BorderStyle = BorderStyle.FixedSingle
+            ' No smaller than designed: Mono leaves rows that only spanning buttons fill (Copy, Paste)
+            ' out of a panel's preferred size.
+            item.MinimumSize = item.Size
         Next
         ' Each button panel is wrapped in a ToolStripControlHost so it sits in the tool strip like
         ' a normal item.

@@ -120,7 +120,12 @@ Partial Public Class FrmNewOffline
         ind2 = If(tagid <= "009", "", If(ind2 = "", "#", ind2.Replace(" ", "#")))
 
         '' +++ Build Worksheet +++
+        ' Mono begins the edit (EditOnEnter) of a focused grid's first new row before the row holds
+        ' its values, and CellBeginEdit found no tag: the row is added unedited.
+        Dim editMode As DataGridViewEditMode = dgvWorkSheet.EditMode
+        dgvWorkSheet.EditMode = DataGridViewEditMode.EditProgrammatically
         dgvWorkSheet.Rows.Add(tagid, ind1, ind2, data.Replace(Chr(30), ""))
+        dgvWorkSheet.EditMode = editMode
         ' Indicators cannot be edited in the grid once a row is added.
         dgvWorkSheet.Rows(dgvWorkSheet.Rows.Count - 1).Cells("ColInd1").ReadOnly = True
         dgvWorkSheet.Rows(dgvWorkSheet.Rows.Count - 1).Cells("ColInd2").ReadOnly = True

@@ -23,6 +23,8 @@ Partial Class UscMarcEditorMenu
         tspMainMenu.Items.Add(New ToolStripSeparator())
         tspMainMenu.Items.Add(New ToolStripControlHost(tlpMenu7) With {.Margin = New Padding(1)})
         tspRightMenu.Items.Add(New ToolStripSeparator())
+        ' No smaller than designed: Mono leaves the cover, which spans the panel's rows, out of its size.
+        tlpOther.MinimumSize = tlpOther.Size
         tspRightMenu.Items.Add(New ToolStripControlHost(tlpOther) With {.Margin = New Padding(1)})
         WorkMode = BelsaVik.OpenBibMode.NewRecord
     End Sub
