@@ -357,7 +357,8 @@ Partial Public NotInheritable Class FrmMarcEditor
                     d = Mid(d, 3)
                 End If
                 running += 1
-                Call performAddTag(de.Key, ind1, ind2, d.Trim, authid.Trim, running)
+                ' A control field keeps its blanks: the 008's positions count from its first character.
+                Call performAddTag(de.Key, ind1, ind2, If(de.Key <= "009", d, d.Trim), authid.Trim, running)
             Next
         Next
         dgvWorkSheet.ResumeLayout(False)
