@@ -597,7 +597,8 @@ Module GlobalFunction
                     tag = dr("tagid").ToString
                     Select Case tag
                         Case "001" To "009"
-                            value = Disp2Marc(tag, dr("subfield").ToString, False)
+                            ' A field stored with its terminator (the merge, the offline import) gets one, as any other.
+                            value = Disp2Marc(tag, dr("subfield").ToString.Replace(ChrW(30), ""), False)
                             If tag = "008" Then value = value.Replace("#", " ")
                             bodyBuilder.Append(value)
                             bodyBuilder.Append(ChrW(30))
@@ -605,7 +606,7 @@ Module GlobalFunction
                             dirBuilder0.Append(tag & Format(newLength - oldLength, "0000") & Format(oldLength, "00000"))
                             oldLength = newLength
                         Case Else
-                            value = Disp2Marc(tag, dr("subfield").ToString, False)
+                            value = Disp2Marc(tag, dr("subfield").ToString.Replace(ChrW(30), ""), False)
                             ' The authority link is written as subfield 0 only when withAuth is
                             ' set.
                             If withAuth AndAlso dr("authlink").ToString.Trim.Length > 0 Then value &= ChrW(31) & "0" & dr("authlink").ToString.Trim
