@@ -351,6 +351,8 @@ Public NotInheritable Class FrmItemGroup
     End Sub
 
     Private Sub tsbDelete_Click(sender As System.Object, e As System.EventArgs) Handles tsbDelete.Click
+        ' The tick just clicked is still being edited: it counts once committed.
+        dgvItem.EndEdit()
         Dim q = From dgvr As DataGridViewRow In dgvItem.Rows.Cast(Of DataGridViewRow)() _
                 Where CBool(dgvr.Cells(ColChk.Name).Value) = True _
                 Select CStr(dgvr.Cells(ColItemID.Name).Value)

@@ -202,6 +202,7 @@ Partial Class FrmItemList
         DataGridViewCellStyle10.BackColor = System.Drawing.Color.AliceBlue
         Me.dgvItem.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle10
         Me.dgvItem.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
+        Me.dgvItem.RowTemplate.MinimumHeight = 30 'Mono sizes the rows without the call number's padding, and then draws none of it
         Me.dgvItem.BackgroundColor = System.Drawing.SystemColors.Window
         Me.dgvItem.BorderStyle = System.Windows.Forms.BorderStyle.None
         DataGridViewCellStyle11.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter

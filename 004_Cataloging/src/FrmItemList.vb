@@ -169,6 +169,12 @@ Public NotInheritable Class FrmItemList
                 .Cells(ColStatusID.Name).Value = r("itemstatusid").ToString
             End With
         Next
+        ' Mono fits an AllCells column when a row is added, before its cells are filled, and
+        ' leaves out the cell's padding: the call number is fitted once filled, padding added.
+        dgvItem.AutoResizeColumn(ColBarcode.Index)
+        ColCallNo.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+        dgvItem.AutoResizeColumn(ColCallNo.Index, DataGridViewAutoSizeColumnMode.AllCells)
+        ColCallNo.Width += ColCallNo.DefaultCellStyle.Padding.Horizontal
         ' Delete and move are enabled only while the grid has rows.
         tsbDel.Enabled = dgvItem.Rows.Count > 0
         tsbMove.Enabled = dgvItem.Rows.Count > 0
