@@ -7,6 +7,7 @@ Public Class DatagridViewCheckBoxHeader
 
     Private _checkState As Boolean
     Private boxBounds As Rectangle
+    Private grid As DataGridView
 
     Public Property CheckState As Boolean
         Get
@@ -25,10 +26,19 @@ Public Class DatagridViewCheckBoxHeader
         ControlPaint.DrawCheckBox(graphics, boxBounds, If(_checkState, ButtonState.Checked, ButtonState.Normal) Or ButtonState.Flat)
     End Sub
 
-    Protected Overrides Sub OnMouseClick(ByVal e As DataGridViewCellMouseEventArgs)
-        MyBase.OnMouseClick(e)
-        Dim grid As DataGridView = DataGridView
-        If grid Is Nothing OrElse e.Button <> MouseButtons.Left Then Return
+    ''' <summary>
+    ''' A click comes through the grid's ColumnHeaderMouseClick: Mono's grid raises it but, unlike
+    ''' Windows, calls no header cell's OnMouseClick.
+    ''' </summary>
+    Protected Overrides Sub OnDataGridViewChanged()
+        MyBase.OnDataGridViewChanged()
+        If grid IsNot Nothing Then RemoveHandler grid.ColumnHeaderMouseClick, AddressOf Grid_ColumnHeaderMouseClick
+        grid = DataGridView
+        If grid IsNot Nothing Then AddHandler grid.ColumnHeaderMouseClick, AddressOf Grid_ColumnHeaderMouseClick
+    End Sub
+
+    Private Sub Grid_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs)
+        If e.ColumnIndex <> ColumnIndex OrElse e.Button <> MouseButtons.Left OrElse grid.Columns(e.ColumnIndex).HeaderCell IsNot Me Then Return
         _checkState = Not _checkState
         grid.EndEdit()
         For Each row As DataGridViewRow In grid.Rows
