@@ -49,10 +49,14 @@ Public Class IndexZ39
 
     ''' <summary>
     ''' The old copy is removed first. The server refuses to remove a record it does not hold, as
-    ''' with a record indexed for the first time, so the insert alone decides the result.
+    ''' with a record indexed for the first time, so the insert alone decides the result. A record
+    ''' deleted (del_bib) or merged away (bibstatusid 0) is only removed, as IndexApp and IndexSolr
+    ''' leave it out.
     ''' </summary>
     Public Function updateZ39(bibid As String) As Boolean
         removeZ39(bibid)
+        Dim db As New DbExecute
+        If db.GetResult("select count(*) from lib_bibinfo where bibid=:bibid and nvl(bibstatusid, 1)<>0", New SQLParam(":bibid", bibid)) = "0" Then Return db.GetError = ""
         If Not insertZ39(bibid) Then Return False
         Return True
     End Function
@@ -92,13 +96,15 @@ Public Class IndexZ39
         Dim db As New DbExecute
         sql = "select leader from lib_bibleader where bibid=:bibid "
         leader = db.GetResult(sql, New SQLParam(":bibid", bibid))
-        ' No leader: a failed query, or a record deleted (del_bib) before its index update.
+        ' No leader: a failed query, or a record deleted (del_bib) before its index update, whose
+        ' delete package names it (recordIdOpaque) with a bare leader.
         If leader = "" Then
             Dim e As String = db.GetError
             If e <> "" Then
                 log.Log(String.Format("getRecord({0}) - {1}", bibid, e))
+                Exit Sub
             End If
-            Exit Sub
+            leader = "00000nam a2200000 a 4500"
         End If
         sql = "select tagid, indicator1, indicator2, subfield from lib_bibdirdf "
         sql &= "where bibid=:bibid order by tagid, linenumber "
