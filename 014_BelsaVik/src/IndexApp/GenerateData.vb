@@ -125,7 +125,8 @@ Namespace IndexApp
                             '
                             ' get strTitle
                             '
-                            strTitle = Regex.Replace(rs_x.Subfield, "\x1F.", " ")
+                            ' A field stored with its terminator (the merge, the offline import) shows without it.
+                            strTitle = Regex.Replace(rs_x.Subfield.Replace(ChrW(30), ""), "\x1F.", " ")
                             strTitle = Regex.Replace(strTitle, "\s{2,}", " ").Trim
                             '
                             ' get strSortTitle
