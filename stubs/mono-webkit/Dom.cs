@@ -5,6 +5,7 @@ using System.Collections;
 using System.Collections.Generic;
 using System.Linq;
 using System.Net;
+using System.Reflection;
 using System.Text;
 using System.Text.RegularExpressions;
 using Mono.WebBrowser.DOM;
@@ -109,13 +110,36 @@ namespace Mono.WebKit
             }
         }
 
-        internal void RaiseMouseUp()
+        internal void RaiseMouseUp(System.Windows.Forms.MouseButtons button)
         {
             for (var e = this; e != null; e = e.ParentElement)
             {
-                if (e._mouseUp != null) e._mouseUp(e, new NodeEventArgs(e));
+                if (e._mouseUp != null)
+                    foreach (NodeEventHandler h in e._mouseUp.GetInvocationList())
+                        if (!RaiseWithButton(h.Target as System.Windows.Forms.HtmlElement, button)) h(e, new NodeEventArgs(e));
                 if (e._click != null) e._click(e, new NodeEventArgs(e));
             }
+        }
+
+        private const BindingFlags Hidden = BindingFlags.NonPublic | BindingFlags.Instance | BindingFlags.Static;
+
+        /// <summary>
+        /// Mono's HtmlElement turns the engine's mouse-up into an HtmlElementEventArgs that carries no
+        /// button (nothing tells it one): the engine raises the element's MouseUp itself, with the
+        /// button it was released with. False when Mono's HtmlElement is not built as expected.
+        /// </summary>
+        private static bool RaiseWithButton(System.Windows.Forms.HtmlElement element, System.Windows.Forms.MouseButtons button)
+        {
+            var events = element == null ? null : typeof(System.Windows.Forms.HtmlElement).GetProperty("Events", Hidden);
+            var key = typeof(System.Windows.Forms.HtmlElement).GetField("MouseUpEvent", Hidden);
+            var pressed = typeof(System.Windows.Forms.HtmlElementEventArgs).GetField("mouse_buttons_pressed", Hidden);
+            var ctor = typeof(System.Windows.Forms.HtmlElementEventArgs).GetConstructor(Hidden, null, Type.EmptyTypes, null);
+            if (events == null || key == null || pressed == null || ctor == null) return false;
+            var handler = ((System.ComponentModel.EventHandlerList)events.GetValue(element, null))[key.GetValue(null)] as System.Windows.Forms.HtmlElementEventHandler;
+            var args = (System.Windows.Forms.HtmlElementEventArgs)ctor.Invoke(null);
+            pressed.SetValue(args, button);
+            if (handler != null) handler(element, args);
+            return true;
         }
 
         private static readonly HashSet<string> Void = new HashSet<string> { "br", "img", "hr", "meta", "link", "input", "col", "area", "base" };

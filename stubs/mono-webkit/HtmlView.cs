@@ -208,7 +208,7 @@ namespace Mono.WebKit
             var at = new PointF(e.X - AutoScrollPosition.X, e.Y - AutoScrollPosition.Y);
             var hit = _boxes.LastOrDefault(b => b.Bounds.Contains(at));
             var target = hit != null ? hit.Element : _engine.Page.BodyElement;
-            if (target != null) target.RaiseMouseUp();
+            if (target != null) target.RaiseMouseUp(e.Button);
         }
     }
 }
