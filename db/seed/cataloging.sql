@@ -730,3 +730,44 @@ insert into lib_parameter (`key`, value) values ('TimeHandle', '30');
 insert into lib_parameter (`key`, value) values ('callnumber', 'DC');
 insert into lib_parameter (`key`, value) values ('registtag', '001');
 insert into lib_parameter (`key`, value) values ('PreviewUrl', 'http://127.0.0.1/opac');
+-- The collections kept at both locations: the item screen offers a location's own (lib_colocation).
+insert into lib_colocation (collectionid, locationid) values ('1', 1), ('2', 1), ('1', 2), ('2', 2);
+-- The MARC records of the books (circulation.sql) and journals (serial.sql) seeded in lib_bibinfo,
+-- which the MARC editor opens from the search, a review file or Serial Control.
+insert into lib_bibleader (bibid, leader) values ('6001', '00000nam a2200000 a 4500'), ('6002', '00000nam a2200000 a 4500'),
+ ('6003', '00000nam a2200000 a 4500'), ('7001', '00000nas a2200000 a 4500'), ('7002', '00000nas a2200000 a 4500'), ('7003', '00000nas a2200000 a 4500');
+insert into lib_bibdirdf (bibid, linenumber, tagid, indicator1, indicator2, subfield) values
+ ('6001', 1, '001', '', '', '6001'), ('6001', 2, '008', '', '', '670101s2017    th            000 0 tha d'),
+ ('6001', 3, '100', '0', ' ', concat(chr(31), 'aสมศักดิ์ ศรีสยาม')),
+ ('6001', 4, '245', '1', '0', concat(chr(31), 'aประวัติศาสตร์ไทย /', chr(31), 'cสมศักดิ์ ศรีสยาม.')),
+ ('6001', 5, '250', ' ', ' ', concat(chr(31), 'aพิมพ์ครั้งที่ 1.')),
+ ('6001', 6, '260', ' ', ' ', concat(chr(31), 'aกรุงเทพฯ :', chr(31), 'bสำนักพิมพ์ห้องสมุด,', chr(31), 'c2560.')),
+ ('6002', 1, '001', '', '', '6002'), ('6002', 2, '008', '', '', '670101s2009    mau           001 0 eng d'),
+ ('6002', 3, '020', ' ', ' ', concat(chr(31), 'a9780262033848')),
+ ('6002', 4, '100', '1', ' ', concat(chr(31), 'aCormen, Thomas H.')),
+ ('6002', 5, '245', '1', '0', concat(chr(31), 'aIntroduction to Algorithms /', chr(31), 'cThomas H. Cormen.')),
+ ('6002', 6, '250', ' ', ' ', concat(chr(31), 'a3rd ed.')),
+ ('6002', 7, '260', ' ', ' ', concat(chr(31), 'aCambridge, Mass. :', chr(31), 'bMIT Press,', chr(31), 'c2009.')),
+ ('6003', 1, '001', '', '', '6003'), ('6003', 2, '008', '', '', '670101s2015    ilu           001 0 eng d'),
+ ('6003', 3, '100', '1', ' ', concat(chr(31), 'aJones, Ann.')),
+ ('6003', 4, '245', '1', '0', concat(chr(31), 'aLibrary Science Handbook /', chr(31), 'cAnn Jones.')),
+ ('6003', 5, '250', ' ', ' ', concat(chr(31), 'a2nd ed.')),
+ ('6003', 6, '260', ' ', ' ', concat(chr(31), 'aChicago :', chr(31), 'bALA,', chr(31), 'c2015.')),
+ ('7001', 1, '001', '', '', '7001'), ('7001', 2, '008', '', '', '670101c20079999th mr p       0   a0tha d'),
+ ('7001', 3, '022', ' ', ' ', concat(chr(31), 'a0125-1234')),
+ ('7001', 4, '245', '0', '0', concat(chr(31), 'aวารสารห้องสมุด.')),
+ ('7001', 5, '260', ' ', ' ', concat(chr(31), 'aกรุงเทพฯ :', chr(31), 'bสมาคมห้องสมุดแห่งประเทศไทย,', chr(31), 'c2550-')),
+ ('7002', 1, '001', '', '', '7002'), ('7002', 2, '008', '', '', '670101c19979999xx mr p       0   a0eng d'),
+ ('7002', 3, '022', ' ', ' ', concat(chr(31), 'a1234-5679')),
+ ('7002', 4, '245', '0', '0', concat(chr(31), 'aJournal of Library Science.')),
+ ('7002', 5, '260', ' ', ' ', concat(chr(31), 'aBangkok :', chr(31), 'bLSS Press,', chr(31), 'c1997-')),
+ ('7003', 1, '001', '', '', '7003'), ('7003', 2, '008', '', '', '670101c19879999th qr p       0   a0tha d'),
+ ('7003', 3, '022', ' ', ' ', concat(chr(31), 'a0857-7099')),
+ ('7003', 4, '245', '0', '0', concat(chr(31), 'aวารสารวิทยาศาสตร์ไทย.')),
+ ('7003', 5, '260', ' ', ' ', concat(chr(31), 'aกรุงเทพฯ :', chr(31), 'bสมาคมวิทยาศาสตร์แห่งประเทศไทย,', chr(31), 'c2530-'));
+-- Their title index entries, as serial.sql gives the journals', so that the search finds them.
+insert into lib_ititle (indexid, numbersort, phrasesort, phrasedisplay, keyword) values
+ (6001, '', 'ประวัติศาสตร์ไทย', 'ประวัติศาสตร์ไทย', 'ประวัติศาสตร์ไทย'),
+ (6002, '', 'introduction to algorithms', 'Introduction to Algorithms', 'introduction to algorithms'),
+ (6003, '', 'library science handbook', 'Library Science Handbook', 'library science handbook');
+insert into lib_ptitle (postid, indexid, bibid, tagid) values (6001, 6001, '6001', '245'), (6002, 6002, '6002', '245'), (6003, 6003, '6003', '245');
