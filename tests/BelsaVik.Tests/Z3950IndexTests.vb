@@ -41,4 +41,23 @@ Public Class Z3950IndexTests
         Assert.Equal(0UI, Hits("First " & word))
         Assert.Equal(1UI, Hits("Second " & word))
     End Sub
+
+    <Fact>
+    Public Sub DeletedOrMergedRecordLeavesTheServer()
+        Dim word As String = "w" & Guid.NewGuid.ToString("N").Substring(0, 9)
+        Dim deleted As String = TestSupport.AddBib("245|10|$aDeleted " & word & " /")
+        Dim merged As String = TestSupport.AddBib("245|10|$aMerged " & word & " /")
+        Dim db As New DbExecute
+        For Each bibid In {deleted, merged}
+            Assert.True(New IndexZ39.Service().SpecificUpdate(bibid))
+        Next
+        Assert.Equal(2UI, Hits(word))
+        ' Deleted as the MARC editor deletes (its rows gone first), merged away as FrmMergeBib leaves it
+        Assert.True(db.executeProcedure("del_bib", New SQLParam(":BibID", deleted)))
+        db.Execute("update lib_bibinfo set bibstatusid='0' where bibid=:bibid", New SQLParam(":bibid", merged))
+        For Each bibid In {deleted, merged}
+            Assert.True(New IndexZ39.Service().SpecificUpdate(bibid))
+        Next
+        Assert.Equal(0UI, Hits(word))
+    End Sub
 End Class
