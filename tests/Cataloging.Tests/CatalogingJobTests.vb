@@ -47,6 +47,11 @@ Public Class CatalogingJobTests
         Return bibid
     End Function
 
+    ''' <summary>A screen's component its designer declares Friend (a menu, a strip).</summary>
+    Private Shared Function Part(Of T)(ByVal form As Object, ByVal name As String) As T
+        Return CType(form.GetType.GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form), T)
+    End Function
+
     Private Shared Function Shows(ByVal grid As DataGridView, ByVal text As String) As Boolean
         Return grid.Rows.Cast(Of DataGridViewRow).Any(Function(r) r.Cells.Cast(Of DataGridViewCell).Any(Function(c) CStr(If(c.FormattedValue, "")).Contains(text)))
     End Function
@@ -107,6 +112,31 @@ Public Class CatalogingJobTests
     End Sub
 
     <Fact>
+    Public Sub C02_HeadingOpensToItsTitlesAndSearchesAgainOrWithoutAKey()
+        Dim key As String = Guid.NewGuid.ToString("N").Substring(0, 6)
+        NewRecord("หัวเรื่อง " & key)
+        NewRecord("หัวเรื่อง " & key)
+        Dim f = Session.OpenFromMenu(menu, "nodeBrowse")
+        Dim grid = Session.Find(Of DataGridView)(f, "dgvSearch")
+        Dim search = Session.Find(Of Button)(f, "btnSearch")
+        Session.Find(Of TextBox)(f, "txtSearch").Text = key
+        Assert.Empty(Session.Answering("OK", Sub() search.PerformClick()))
+        ' The heading of both records opens to them, each shown by its title
+        Session.Raise(f, "dgvSearch_CellDoubleClick", grid, New DataGridViewCellEventArgs(1, 0))
+        Assert.Equal(3, grid.Rows.Count)
+        Assert.All({1, 2}, Sub(i) Assert.StartsWith("หัวเรื่อง " & key, CStr(grid.Rows(i).Cells("ColKey1").FormattedValue)))
+        ' Searched again from the last of those rows, then with no key: every heading, painted
+        grid.CurrentCell = grid.Rows(2).Cells(1)
+        Assert.Empty(Session.Answering("OK", Sub() search.PerformClick()))
+        Session.Find(Of TextBox)(f, "txtSearch").Text = ""
+        Session.Errors.Clear()
+        Session.Answering("OK", Sub() search.PerformClick())
+        grid.Refresh()
+        Assert.Empty(Session.Errors)
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub C03_NewRecordIsSavedAndIndexed()
         Dim editor As Form = Nothing
         Assert.Empty(Session.Answering("OK", Sub() editor = Session.OpenFromMenu(menu, "nodeNewBib")))
@@ -127,6 +157,30 @@ Public Class CatalogingJobTests
         Assert.Equal("1", Scalar("select count(*) from lib_ptitle p, lib_ititle i where p.indexid=i.indexid and p.bibid=:b and i.phrasedisplay like :t", New SQLParam(":b", bibid), New SQLParam(":t", title & "%")))
         editor.Close()
     End Sub
+    <Fact>
+    Public Sub C03_EditorLoadsWholeRecordsAndRefusesATitleWithoutText()
+        ' A seeded book, stored as the catalogue keeps it
+        Dim editor = CType(New Cataloging.FrmMarcEditor(BelsaVik.RecordSource.Catalog).getForm("6002", BelsaVik.OpenBibMode.Edit), Form)
+        editor.Show()
+        Assert.True(Shows(Session.Find(Of DataGridView)(editor, "dgvWorkSheet"), "Introduction to Algorithms"))
+        ' The cover thumbnail is not cut off by the panel it spans in the editor's menu
+        Dim cover = Session.Find(Of Control)(editor, "UscBookCover1")
+        Assert.True(cover.Parent.Height >= cover.Height, cover.Parent.Bounds.ToString)
+        editor.Close()
+        ' A MARC file whose 008 begins with blanks keeps its 40 positions
+        Dim f008 As String = "      s2566    th            000 0 tha d"
+        Dim marc As String = MarcRecord.Build("00000nam a2200000 a 4500", "001x1", "008" & f008, "24510$aไฟล์ " & Guid.NewGuid.ToString("N").Substring(0, 6))
+        editor = CType(New Cataloging.FrmMarcEditor(BelsaVik.RecordSource.None).getForm(Text.Encoding.UTF8.GetBytes(marc), BelsaVik.OpenBibMode.CREATE), Form)
+        editor.Show()
+        Dim grid = Session.Find(Of DataGridView)(editor, "dgvWorkSheet")
+        Assert.Equal(f008.Replace(" ", "#"), CStr(grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColTag").Value) = "008").Cells("ColData").Value))
+        ' A 245 holding only its subfield code has no title: the save refuses it
+        SetField(grid, "245", "$a")
+        Assert.Contains(Session.Answering("OK", Sub() Run(editor, "mnuEditor_MenuSaveRecord")), Function(m) m.Contains("245"))
+        Assert.False(CType(editor, BelsaVik.ItfMarcEditor).SaveCompleted)
+        editor.Close()
+    End Sub
+
     <Fact>
     Public Sub C03_DeleteIsRefusedWhileAnItemHoldsTheRecordThenRemovesItAndItsIndex()
         Dim bibid As String = NewRecord("ลบ " & Guid.NewGuid.ToString("N").Substring(0, 6))
@@ -171,6 +225,8 @@ Public Class CatalogingJobTests
         db.Execute("insert into lib_bibdirdf (bibid, tagid, indicator1, indicator2, subfield, linenumber) values (:b, '650', ' ', '7', :s, 3)", New SQLParam(":b", dup), New SQLParam(":s", ChrW(31) & "aการจัดหมวดหมู่"))
         db.Execute("insert into lib_item (itemid, barcode, bibid, copy) values (:i, :c, :b, 1)", New SQLParam(":i", "m" & dup), New SQLParam(":c", "M" & dup), New SQLParam(":b", dup))
         Dim f = Session.OpenFromMenu(menu, "nodeMergeBib")
+        ' The bib id boxes have room to type in (Mono sizes a tool-strip text box by its text)
+        Assert.True(CType(Session.Find(Of ToolStrip)(f, "ToolStrip1").Items("tstMainBib"), ToolStripTextBox).TextBox.Width >= 100)
         Session.Find(Of ToolStrip)(f, "ToolStrip1").Items("tstMainBib").Text = main
         Session.Raise(f, "tsbMainLoad_Click", Nothing, EventArgs.Empty)
         Session.Find(Of ToolStrip)(f, "ToolStrip2").Items("tstMergeBib").Text = dup
@@ -232,6 +288,44 @@ Public Class CatalogingJobTests
     End Sub
 
     <Fact>
+    Public Sub C08_FieldsStoredWithTheirTerminatorAreListedAndUploadedWhole()
+        ' As the merge and the offline import store them
+        Dim title As String = "สหบรรณานุกรม " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim bibid As String = NewRecord(title)
+        db.Execute("update lib_bibdirdf set subfield=concat(subfield, chr(30)) where bibid=:b", New SQLParam(":b", bibid))
+        Assert.True(New BelsaVik.IndexApp.Service().SpecificUpdate(bibid))
+        Assert.Equal(title, Scalar("select title from lib_bibinfo where bibid=:b", New SQLParam(":b", bibid)))
+        Dim record = GetType(Cataloging.FrmMenu).Assembly.GetType("Cataloging.GlobalFunction").GetMethod("getMarcRecord").Invoke(Nothing, {bibid, False})
+        Dim uc As New Cataloging.UnionCatalog
+        Assert.True(uc.OpenConnection())
+        Dim librarian = uc.getLogon("ucadmin", "ucadmin")
+        Dim err As String = ""
+        Assert.True(uc.save2UC(librarian.SessionID, librarian.LocationID, Text.Encoding.UTF8.GetBytes(CStr(record)), Nothing, err, ""), err)
+    End Sub
+
+    <Fact>
+    Public Sub C09_FixedFieldEditorsOpenTheirMenusAndDatePicker()
+        ' Below the clicked cell: Mono's DataGridView has no EditingPanel. The codes come from the offline copy the login writes.
+        Dim copy As New BelsaVik.ManageFile
+        copy.WriteCodePosition()
+        Dim leader As New Cataloging.FrmLeader
+        leader.getForm("00000nam a2200000 a 4500")
+        Dim f008 As New Cataloging.Frm008
+        f008.getForm("      s        th            000 0 tha d", BelsaVik.MatType.Book)
+        Dim f007 As New Cataloging.Frm007
+        f007.getForm("ta", BelsaVik.MatType.Book)
+        For Each editor In {New With {.form = CType(leader, Form), .pos = "05"}, New With {.form = CType(f008, Form), .pos = "07-10"}, New With {.form = CType(f007, Form), .pos = "00"}}
+            editor.form.Show()
+            Dim grid = Session.Find(Of DataGridView)(editor.form, "dgvData")
+            Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColPos").Value) = editor.pos)
+            grid.CurrentCell = row.Cells("ColData")
+            Session.Raise(editor.form, "dgvData_CellClick", grid, New DataGridViewCellEventArgs(grid.Columns("ColData").Index, row.Index))
+            If editor.form IsNot f008 Then Assert.True(Part(Of ContextMenuStrip)(editor.form, "cmsCode").Visible, editor.pos)
+            editor.form.Close()
+        Next
+    End Sub
+
+    <Fact>
     Public Sub C09_OfflineWorksheetIsSavedAsAMarcFile()
         Dim title As String = "ออฟไลน์ " & Guid.NewGuid.ToString("N").Substring(0, 6)
         ' The offline copy of the dictionaries that the login writes
@@ -246,7 +340,12 @@ Public Class CatalogingJobTests
         End Try
         SetField(Session.Find(Of DataGridView)(f, "dgvWorkSheet"), "245", "$a" & title)
         SetField(Session.Find(Of DataGridView)(f, "dgvWorkSheet"), "008", "######s2567####th############000#0#tha#d")
+        ' Copy and Paste are in view (Mono lays out no height for rows that only spanning buttons fill)
+        Assert.True(Part(Of Control)(f, "btnCopy").Height >= 20)
+        ' Saved from the worksheet being typed in, it reloads as saved
+        Session.Find(Of DataGridView)(f, "dgvWorkSheet").Focus()
         Dim asked = Session.Answering("OK", Sub() Session.Raise(f, "btnSave_Click", Nothing, EventArgs.Empty))
+        Assert.Equal({"บันทึกข้อมูลเรียบร้อยแล้ว"}, asked)
         Dim file As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Cataloging.FrmMenu).Assembly.Location), "Cataloging", "Offline", Session.Find(Of TextBox)(f, "txtBibID").Text & ".mrc")
         Assert.True(IO.File.Exists(file), String.Join(" | ", asked))
         Try
@@ -301,6 +400,12 @@ Public Class CatalogingJobTests
             Assert.Equal("15", Scalar("select itemstatusid from lib_item where barcode=:c", New SQLParam(":c", b)))
             Assert.Equal("1", Scalar("select count(*) from lib_itemstatuschange where itemid=:i and oldstatus=1 and newstatus=15", New SQLParam(":i", "g" & b)))
         Next
+        ' The header's tick box ticks every row (Mono raises only the grid's header click), which then leave the list
+        Dim grid = Session.Find(Of DataGridView)(f, "dgvItem")
+        grid.GetType.GetMethod("OnColumnHeaderMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellMouseEventArgs(0, -1, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))})
+        Assert.All(grid.Rows.Cast(Of DataGridViewRow), Sub(r) Assert.True(CBool(r.Cells("ColChk").Value)))
+        Session.Raise(f, "tsbDelete_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(0, grid.Rows.Count)
         f.Close()
         IO.File.Delete(file)
     End Sub
@@ -320,10 +425,22 @@ Public Class CatalogingJobTests
     Public Sub C12_ItemIsAddedAndADuplicateBarcodeRefused()
         Dim bibid As String = NewRecord("ตัวเล่ม " & Guid.NewGuid.ToString("N").Substring(0, 6))
         Dim barcode As String = "I" & bibid
+        ' A location offers its own collections
+        Using f As New Cataloging.FrmItem(bibid, "", BelsaVik.OpenMode.Insert)
+            f.Show()
+            Session.Find(Of ComboBox)(f, "cmbLocation").SelectedValue = 1D
+            Assert.NotEqual(0, Session.Find(Of ComboBox)(f, "cmbCollection").Items.Count)
+        End Using
         SaveItem(bibid, barcode, "QA76.73 .V5 2010")
         Assert.Equal("QA76.73 .V5 2010", Scalar("select callno from lib_item where bibid=:b and barcode=:c and controlstatus=1", New SQLParam(":b", bibid), New SQLParam(":c", barcode)))
         Assert.Contains(SaveItem(bibid, barcode, "QA76.73 .V5 2010 ฉ.2"), Function(m) m.Contains("รหัสบาร์โค้ดซ้ำ"))
         Assert.Equal("1", Scalar("select count(*) from lib_item where barcode=:c", New SQLParam(":c", barcode)))
+        ' The item list gives the call number its width, padding included
+        Using list = New Cataloging.FrmItemList().getForm(bibid)
+            list.Show()
+            Dim cell = Session.Find(Of DataGridView)(list, "dgvItem").Rows(0).Cells("ColCallNo")
+            Assert.True(cell.OwningColumn.Width >= TextRenderer.MeasureText(CStr(cell.Value), cell.InheritedStyle.Font).Width + cell.InheritedStyle.Padding.Horizontal, cell.OwningColumn.Width.ToString)
+        End Using
     End Sub
 
     <Fact>
