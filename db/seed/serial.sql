@@ -188,15 +188,3 @@ insert into lib_srlcheckin (checkinid, holdingid, itemid, expectdate, receivedat
  (103, 'h00000003', '', '25670701', '', '', 26, 28, 56, 2, '40', '3', '0', '0', '0', '0', '0', '0', '2567', '0', '0', '0', '0', '', 2, 3),
  (104, 'h00000003', '', '25671001', '', '', 26, 28, 56, 2, '40', '4', '0', '0', '0', '0', '0', '0', '2567', '0', '0', '0', '0', '', 2, 4);
 insert into lib_srlcheckinitem (checkinid, itemid, jmarcid) values (101, '', '');
--- The journals' MARC records, which cataloguing's editor opens (and, from its menu, their check-in).
-insert into lib_bibleader (bibid, leader) values ('7001', '00000cas a2200000 a 4500'), ('7002', '00000cas a2200000 a 4500'), ('7003', '00000cas a2200000 a 4500');
-insert into lib_bibdirdf (bibid, tagid, indicator1, indicator2, subfield, linenumber) values
- ('7001', '008', '', '', concat('500101c2007    th mr p       0   a0tha d', chr(30)), 1),
- ('7001', '022', '', '', concat(chr(31), 'a0125-1234', chr(30)), 2),
- ('7001', '245', '0', '0', concat(chr(31), 'aวารสารห้องสมุด', chr(30)), 3),
- ('7002', '008', '', '', concat('400101c1997    xx mr p       0   a0eng d', chr(30)), 1),
- ('7002', '022', '', '', concat(chr(31), 'a1234-5679', chr(30)), 2),
- ('7002', '245', '0', '0', concat(chr(31), 'aJournal of Library Science', chr(30)), 3),
- ('7003', '008', '', '', concat('300101c1987    th qr p       0   a0tha d', chr(30)), 1),
- ('7003', '022', '', '', concat(chr(31), 'a0857-7099', chr(30)), 2),
- ('7003', '245', '0', '0', concat(chr(31), 'aวารสารวิทยาศาสตร์ไทย', chr(30)), 3);
