@@ -22,3 +22,7 @@ CREATE TABLE lib_acqbib (
     year VARCHAR2(255)
 );
 CREATE SEQUENCE lib_acqbib_seq;
+-- A title requested from a gift's thanks (001 UcThanksResource) inserts without acqbibid (Oracle numbers it):
+-- the database gives the next after the highest.
+CREATE TRIGGER lib_acqbib_id BEFORE INSERT ON lib_acqbib FOR EACH ROW
+    :new.acqbibid := NVL(:new.acqbibid, (SELECT NVL(MAX(acqbibid), 0) + 1 FROM lib_acqbib));

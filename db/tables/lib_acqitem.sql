@@ -27,3 +27,7 @@ CREATE TABLE lib_acqitem (
     vdid NUMBER
 );
 CREATE SEQUENCE lib_acqitem_seq;
+-- Its copies (001 UcThanksResource) insert without acqitemid (Oracle numbers it):
+-- the database gives the next after the highest.
+CREATE TRIGGER lib_acqitem_id BEFORE INSERT ON lib_acqitem FOR EACH ROW
+    :new.acqitemid := NVL(:new.acqitemid, (SELECT NVL(MAX(acqitemid), 0) + 1 FROM lib_acqitem));

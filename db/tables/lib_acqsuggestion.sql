@@ -28,3 +28,7 @@ CREATE TABLE lib_acqsuggestion (
     unit VARCHAR2(255),
     upid NUMBER
 );
+-- A merged suggestion (001 DlgMerge) inserts without sgid (Oracle numbers it):
+-- the database gives the next after the highest.
+CREATE TRIGGER lib_acqsuggestion_id BEFORE INSERT ON lib_acqsuggestion FOR EACH ROW
+    :new.sgid := NVL(:new.sgid, (SELECT NVL(MAX(sgid), 0) + 1 FROM lib_acqsuggestion));
