@@ -830,7 +830,7 @@ Public Class FrmPOLocation
                 cboLocation.ValueMember = "locationid"
                 cboLocation.DisplayMember = "locationname"
                 cboLocation.DataSource = dt
-                cboLocation.SelectedValue = 0
+                cboLocation.SelectedValue = CDec(0)
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", FormID, fLine, "2") + vbCrLf + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -115,6 +115,25 @@ Partial Public Class PolicyJobTests
     End Sub
 
     <Fact>
+    Public Sub M04_TheHolidayTabOpensOnAllBranches()
+        Dim form = Open("mnuPOLocation")
+        Dim tabs = Session.Find(Of TabControl)(form, "TCLocation")
+        Assert.Empty(Session.Answering("OK", Sub() tabs.SelectedTab = Session.Find(Of TabPage)(form, "tpHoliday")))
+        Assert.Equal(0D, Session.Find(Of ComboBox)(form, "cboLocation").SelectedValue)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M04_AnOpeningHourShowsTheTimeItSaves()
+        Dim hours As New PolicyManagement.FrmOpeninghour(1)
+        hours.Show()
+        Dim open = Session.Find(Of DateTimePicker)(hours, "dtptimeopen")
+        open.Value = Today.AddHours(8.5)
+        Assert.Equal("08:30", open.Text)
+        hours.Close()
+    End Sub
+
+    <Fact>
     Public Sub M05_APatronTypeNeedsItsThaiNameAndIsThenSaved()
         Dim name As String = "Type " & Guid.NewGuid.ToString("N").Substring(0, 6)
         Dim type As New PolicyManagement.FrmPatrontype("", 1)
