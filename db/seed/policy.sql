@@ -34,3 +34,7 @@ insert into lib_acqdocumentsetting (locationid, pagewidth, pageheight, marginlef
 select locationid, 21, 29.7, 2, 1.5, 1.5, 1.5, 22, 11, 'Tahoma', 12, 'Tahoma', 12, 2, 2, 1, 0, 0,
     16, 0, 1, 0, 1, 0, 0, 0, 12, 1, 0, 0, 0, 1, 0, 0, '12', '0', '0', '1', '0', '1', '0', '0'
 from (select 1 as locationid from dual union all select 2 from dual) l;
+-- The blocks a loan checks (Circulation's CirPatron.eBlockType numbers them), which the loan
+-- policy's block tab (M07) names and lib_checkblock rules refer to.
+insert into lib_blockcode (blockid, blockdesth) values (1, 'ค่าปรับต่อรายการเกินกำหนด'), (2, 'ค้างส่งเกินกำหนด'), (3, 'ค่าปรับรวมเกินกำหนด'),
+  (4, 'มีทรัพยากรสูญหาย'), (5, 'สมาชิกหมดอายุ'), (6, 'ค่าปรับค้างชำระเกินกำหนด');

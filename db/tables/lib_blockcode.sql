@@ -1,3 +1,4 @@
 CREATE TABLE lib_blockcode (
+    blockid NUMBER,
     blockdesth VARCHAR2(255)
 );
