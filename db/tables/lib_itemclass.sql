@@ -8,6 +8,6 @@ CREATE TABLE lib_itemclass (
     itemclassid NUMBER,
     itemclassname VARCHAR2(255),
     maxcirnum NUMBER,
-    selfcirflag NUMBER,
+    selfcirflag NUMBER DEFAULT 0,
     spccirtype VARCHAR2(255)
 );

@@ -6,6 +6,6 @@ CREATE TABLE lib_pttype (
     pttypenameeng VARCHAR2(255),
     pttypenamethai VARCHAR2(255),
     pttypestatus NUMBER,
-    selfcirflag NUMBER
+    selfcirflag NUMBER DEFAULT 0
 );
 CREATE SEQUENCE lib_pttype_seq;
