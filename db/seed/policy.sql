@@ -38,3 +38,7 @@ from (select 1 as locationid from dual union all select 2 from dual) l;
 -- policy's block tab (M07) names and lib_checkblock rules refer to.
 insert into lib_blockcode (blockid, blockdesth) values (1, 'ค่าปรับต่อรายการเกินกำหนด'), (2, 'ค้างส่งเกินกำหนด'), (3, 'ค่าปรับรวมเกินกำหนด'),
   (4, 'มีทรัพยากรสูญหาย'), (5, 'สมาชิกหมดอายุ'), (6, 'ค่าปรับค้างชำระเกินกำหนด');
+-- The staff's lines of work (M05): the seeded positions (patron.sql) are in line 1, and a new
+-- position is added to a line.
+insert into lib_ptline (lineid, linenamethai, linenameeng, linestatus) values (1, 'สายวิชาการ', 'Academic', 1), (2, 'สายสนับสนุน', 'Support', 1);
+select setval(lib_ptline_seq, 2);
