@@ -7,7 +7,7 @@ insert ignore into lib_parameter (`key`, value) values ('UseEDatabase', 'TRUE');
 insert ignore into lib_parameter (`key`, value) values ('BRAPVFLAG', '1');
 insert ignore into lib_parameter (`key`, value) values ('BookShelf', 'http://127.0.0.1/bookshelf');
 insert ignore into lib_parameter (`key`, value) values ('SMTP', '127.0.0.1');
-insert ignore into lib_parameter (`key`, value) values ('SendmailAuth', '25;False;library@elverix.local;;False;');
+insert ignore into lib_parameter (`key`, value) values ('SendmailAuth', '25;False;library@elverix.ac.th;;False;');
 insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (11, 'Member Card', null, 1, 0);
 insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (27, 'Self Check', null, 1, 0);
 insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (29, 'Resource Delivery', null, 1, 0);
