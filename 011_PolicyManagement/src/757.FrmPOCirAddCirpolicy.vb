@@ -510,7 +510,19 @@ Public Class FrmPOCirAddCirpolicy
         txtDueDate.Text = ""
     End Sub
 
+    ''' <summary>
+    ''' Mono raises no CloseUp: its calendar closes by handing the focus back to the picker.
+    ''' </summary>
+    Private dueDateDropped As Boolean
+    Private Sub DefaultDueDate_DropDown(sender As Object, e As EventArgs) Handles DefaultDueDate.DropDown
+        dueDateDropped = True
+    End Sub
+    Private Sub DefaultDueDate_GotFocus(sender As Object, e As EventArgs) Handles DefaultDueDate.GotFocus
+        If dueDateDropped Then DefaultDueDate_CloseUp(sender, e)
+    End Sub
+
     Private Sub DefaultDueDate_CloseUp(sender As Object, e As EventArgs) Handles DefaultDueDate.CloseUp
+        dueDateDropped = False
         ' Both sides are fixed-width yyyyMMdd strings, so string order matches date order. Only a
         ' day strictly after the server day is accepted, and choosing the server day itself clears
         ' the label.

@@ -35,10 +35,9 @@ Public Class UcPOCirAddItemclassFineType
     End Sub
     Private Sub UcPOCirAddItemclassFineType_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Load_Search(POType.location)
-        Load_Finetype(POType.location, "")
-        ' Setting the index raises SelectedIndexChanged, which shows page 0 of the rows that were
-        ' just loaded.
+        ' The page size is chosen before the rows are loaded: ShowFinetypePage divides by it.
         cboRowPerPage.SelectedIndex = 0
+        Load_Finetype(POType.location, "")
     End Sub
 
     Private Sub tsbSearch_Click(sender As Object, e As EventArgs) Handles tsbSearch.Click

@@ -166,13 +166,27 @@ Partial Public Class PolicyJobTests
         Session.Answering("Yes", Sub() Session.Find(Of Button)(rule, "btnSave").PerformClick())
         Assert.Equal(DialogResult.OK, rule.DialogResult)
         Dim keys = {New SQLParam(":l", ids(0)), New SQLParam(":p", ids(1)), New SQLParam(":i", ids(2))}
-        Assert.Equal("14", Scalar("select cirperiod from lib_ptpolicy where locationid=:l and pttypeid=:p and itemclassid=:i", keys))
+        Assert.Equal("14|-", Scalar("select cirperiod||'|'||defaultduedate from lib_ptpolicy where locationid=:l and pttypeid=:p and itemclassid=:i", keys))
         rule.Close()
         Dim form = Open("mnuPOCir")
         Session.Find(Of TabControl)(form, "tbCirculation").SelectedTab = Session.Find(Of TabPage)(form, "tpCirculationPolicy")
         Application.DoEvents()
         Dim page = Controls(form).OfType(Of PolicyManagement.UcPOCirPolicy).Single
         Assert.Contains(Session.Find(Of DataGridView)(page, "dgvRule").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("colcirperiod").Value).StartsWith("14"))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M07_TheFineTypeBlockAndSelfCheckTabsList()
+        Dim form = Open("mnuPOCir")
+        Dim tabs = Session.Find(Of TabControl)(form, "tbCirculation")
+        Assert.Empty(Session.Answering("OK", Sub() tabs.SelectedTab = Session.Find(Of TabPage)(form, "tpFinePolicy")))
+        Assert.NotEmpty(Session.Find(Of DataGridView)(form, "dgvItemclass").Rows)
+        tabs.SelectedTab = Session.Find(Of TabPage)(form, "tpblockpolicy")
+        Assert.Equal(Scalar("select count(*) from lib_checkblock"), Session.Find(Of DataGridView)(form, "dgvRule").Rows.Count.ToString)
+        tabs.SelectedTab = Session.Find(Of TabPage)(form, "tpSelfcir")
+        Dim listed = Session.Find(Of DataGridView)(form, "dgvPttype").Rows.Count + Session.Find(Of DataGridView)(form, "dgvSelectedPttype").Rows.Count
+        Assert.Equal(Scalar("select count(*) from lib_pttype where pttypestatus=1 and pttypeid<>0"), listed.ToString)
         form.Close()
     End Sub
 
