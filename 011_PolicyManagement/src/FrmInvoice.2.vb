@@ -46,7 +46,7 @@ Partial Public Class FrmInvoice
                     cboprinttype.SelectedValue = Print_type.ToString
 
                     invdtemplatefintype = GetTemplateType(invdtemplateid)
-                    cbofintype.SelectedValue = invdtemplatefintype
+                    cbofintype.SelectedValue = CDec(invdtemplatefintype)
 
                     Load_TemplateData(invdtemplateid)
                     Load_TemplateView(invdtemplateid, False)
@@ -84,7 +84,7 @@ Partial Public Class FrmInvoice
                 getPaperSize(getTemplateData)
 
                 invdtemplatefintype = GetTemplateType(invdtemplateid)
-                cbofintype.SelectedValue = invdtemplatefintype
+                cbofintype.SelectedValue = CDec(invdtemplatefintype)
                 Load_TemplateData(invdtemplateid)
                 Load_TemplateView(invdtemplateid, False)
         End Select
@@ -261,12 +261,14 @@ Partial Public Class FrmInvoice
 
     Private Sub dgvData_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles dgvData.CellValueChanged
         If e.RowIndex = -1 OrElse e.ColumnIndex = -1 Then Exit Sub
+        ' Mono raises this for each value Rows.Add sets: the row is whole once its id is in.
+        If dgvData.Rows(e.RowIndex).Cells("COLINVTEMPDATAID").Value Is Nothing Then Exit Sub
         dgvData.EndEdit()
         If dgvData.Columns(e.ColumnIndex).Name = "colCheckvisible" Then dgvData.Invalidate()
 
-        Dim templateDataID As String = dgvData.CurrentRow.Cells("COLINVTEMPDATAID").Value.ToString
+        Dim templateDataID As String = dgvData.Rows(e.RowIndex).Cells("COLINVTEMPDATAID").Value.ToString
         Dim state As Boolean
-        If CBool(dgvData.CurrentRow.Cells("colCheckvisible").Value) Then
+        If CBool(dgvData.Rows(e.RowIndex).Cells("colCheckvisible").Value) Then
             state = True
         Else
             state = False

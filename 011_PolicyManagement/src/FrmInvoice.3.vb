@@ -235,7 +235,7 @@ Partial Public Class FrmInvoice
         cboLocation.DataSource = dtLoc
         cboLocation.DisplayMember = "locationname"
         cboLocation.ValueMember = "locationid"
-        cboLocation.SelectedValue = "0"
+        cboLocation.SelectedValue = CDec(0)
 
     End Sub
 

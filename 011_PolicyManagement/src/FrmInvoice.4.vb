@@ -222,7 +222,7 @@ Partial Public Class FrmInvoice
                 strSQL &= " align, querytext, ordertext, "
                 strSQL &= " visibletext, display, cirinvdtempid, invdpart)"
 
-                strSQL &= " values(:invtempdataid, :name, :data,"
+                strSQL &= " values(lib_cirinvdtempdata_seq.nextval, :name, :data,"
                 strSQL &= " :align, :querytext, :ordertext, "
                 strSQL &= " :visibletext, :display, :cirinvdtempid, :invdpart) returning invtempdataid into :oinvtempdataid"
                 Dim itemp As String
@@ -235,20 +235,20 @@ Partial Public Class FrmInvoice
                     cmdS.Parameters.Add(":ordertext", dr.Item("ordertext").ToString)
                     cmdS.Parameters.Add(":visibletext", dr.Item("visibletext").ToString)
                     cmdS.Parameters.Add(":display", dr.Item("display").ToString)
-                    cmdS.Parameters.Add(":cirinvdtempid", dr.Item("invdtemplateid").ToString)
+                    cmdS.Parameters.Add(":cirinvdtempid", invdtemplateid)
                     cmdS.Parameters.Add(":invdpart", dr.Item("invdpart").ToString)
                     cmdS.Parameters.Add(":oinvtempdataid", OracleDbType.Int32).Direction = ParameterDirection.ReturnValue
                     cmdS.CommandText = strSQL
                     cmdS.ExecuteNonQuery()
 
                     itemp = cmdS.Parameters(":oinvtempdataid").Value.ToString
-                    ' Every copied row is added under the same key, invdtemplateid. Dictionary.Add
-                    ' throws on a repeated key, so this line is inside the Try that rolls the data
-                    ' rows back.
-                    dictTempid.Add(invdtemplateid, itemp)
+                    ' The source row's id (the name of its control on the layout) maps to the copy's.
+                    dictTempid.Add(dr.Item("invtempdataid").ToString, itemp)
                 Next
 
                 cmdtran.Commit()
+                ' The layout on screen is still the source's: savelayout writes it to the copy.
+                openMode = BelsaVik.OpenMode.Duplicate
             Catch ex As Exception
                 cmdtran.Rollback()
                 ' The template row was committed in a separate transaction above, so rolling back

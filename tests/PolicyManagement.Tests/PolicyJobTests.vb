@@ -305,11 +305,27 @@ Partial Public Class PolicyJobTests
         Dim id = list.Items(0).SubItems(1).Text
         form.Close()
         Dim invoice As New PolicyManagement.FrmInvoice(BelsaVik.OpenMode.EditMode, id)
-        Session.Answering("OK", Sub() invoice.Show())
+        Assert.Empty(Session.Answering("OK", Sub() invoice.Show()))
         Session.Find(Of TextBox)(invoice, "txtSlipWidth").Text = "8"
         Session.Answering("OK", Sub() Session.Find(Of Button)(invoice, "btnSavePaperSize").PerformClick())
         Assert.Equal(302, CInt(Val(Scalar("select papersize from lib_cirinvdtemplate where cirinvdtempid=:id", New SQLParam(":id", id)))))
         invoice.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M11_ACopiedReceiptTemplateGetsItsOwnFields()
+        Dim source = Scalar("select min(cirinvdtempid) from lib_cirinvdtemplate")
+        Dim before = Scalar("select max(cirinvdtempid) from lib_cirinvdtemplate")
+        Dim copy As New PolicyManagement.FrmInvoice(BelsaVik.OpenMode.NewMode, source)
+        copy.Show()
+        Assert.Empty(Session.Answering("OK", Sub() Item(copy, "tsbSave").PerformClick()))
+        copy.Close()
+        Dim id = Scalar("select max(cirinvdtempid) from lib_cirinvdtemplate where cirinvdtempid<>:b and cirfintypeid=(select cirfintypeid from lib_cirinvdtemplate where cirinvdtempid=:s)", New SQLParam(":b", before), New SQLParam(":s", source))
+        Assert.NotEqual("", id)
+        Assert.Equal(Scalar("select count(*) from lib_cirinvdtempdata where cirinvdtempid=:s", New SQLParam(":s", source)), Scalar("select count(*) from lib_cirinvdtempdata where cirinvdtempid=:c", New SQLParam(":c", id)))
+        Dim form = Open("mnuPOCirReciept")
+        Assert.Contains(Session.Find(Of ListView)(form, "lsvtemplate").Items.Cast(Of ListViewItem), Function(i) i.SubItems(1).Text = id)
+        form.Close()
     End Sub
 
     <Fact>
