@@ -1,7 +1,7 @@
 CREATE TABLE lib_ddlocation (
     ddlocationid NUMBER,
     ddlocationname VARCHAR2(255),
-    ddlocationstatus VARCHAR2(255)
+    ddlocationstatus VARCHAR2(255) DEFAULT '1'
 );
 -- A new document-delivery point (011 FrmAddDDLocation) inserts without ddlocationid (Oracle numbers it):
 -- the database gives the next after the highest.
