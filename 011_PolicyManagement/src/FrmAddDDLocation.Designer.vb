@@ -121,7 +121,8 @@ Partial Class FrmAddDDLocation
         'FrmAddDDLocation
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        ' At its designed size: Mono measures the default font smaller than 7x16 and shrank it.
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(407, 162)
         Me.Font = New System.Drawing.Font("Tahoma", 9.75!)
         Me.Name = "FrmAddDDLocation"

@@ -380,7 +380,8 @@ Partial Class FrmAddLocationSetting
         'FrmAddLocationSetting
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        ' At its designed size: Mono measures the default font smaller than 7x16 and shrank it.
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(489, 349)
         Me.Font = New System.Drawing.Font("Tahoma", 9.75!)
         Me.Name = "FrmAddLocationSetting"

@@ -178,7 +178,8 @@ Partial Class frmInsureRate
         'frmInsureRate
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        ' At its designed size: Mono measures the default font smaller than 7x16 and shrank it.
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(345, 319)
         Me.Font = New System.Drawing.Font("Tahoma", 9.75!)
         Me.Name = "frmInsureRate"

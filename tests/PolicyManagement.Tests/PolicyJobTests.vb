@@ -342,6 +342,21 @@ Partial Public Class PolicyJobTests
     End Sub
 
     <Fact>
+    Public Sub M12_ANewDeliveryPointIsListed()
+        Dim name As String = "DD point " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim point As New PolicyManagement.FrmAddDDLocation(PolicyManagement.OpenMode.New_Record)
+        point.Show()
+        Session.Find(Of TextBox)(point, "txtName").Text = name
+        Session.Find(Of Button)(point, "btnSave").PerformClick()
+        Assert.Equal(DialogResult.OK, point.DialogResult)
+        point.Close()
+        Dim form = Open("mnuDDPolicy")
+        Dim listed = Session.Find(Of DataGridView)(form, "dgvDDLocation").Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(2).Value) = name)
+        Assert.NotEqual("", CStr(listed.Cells(3).Value))
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub M14_ADeliveryPointNameIsTakenOnce()
         Dim name As String = "Point " & Guid.NewGuid.ToString("N").Substring(0, 6)
         For Each expected In {DialogResult.OK, DialogResult.None}
