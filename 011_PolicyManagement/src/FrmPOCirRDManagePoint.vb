@@ -38,7 +38,7 @@ Public Class FrmPOCirRDManagePoint
 
             ' These TypeID strings are what gets saved as the point's type, and PType must match
             ' one of them.
-            dt.Rows.Add("1", "Put on point")
+            dt.Rows.Add("1", "Put on site")
             dt.Rows.Add("2", "Delivery on time")
 
             cbbtype.DisplayMember = "TypeNAME"
