@@ -150,6 +150,21 @@ Partial Public Class PolicyJobTests
     End Sub
 
     <Fact>
+    Public Sub M05_APositionIsAddedToALine()
+        Dim name As String = "Position " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim position As New PolicyManagement.FrmPosition("", 1)
+        position.Show()
+        Session.Find(Of TextBox)(position, "txtPositionTH").Text = name
+        Dim line = Session.Find(Of ComboBox)(position, "cboPositionLine")
+        Assert.NotEmpty(line.Items)
+        line.SelectedIndex = line.Items.Count - 1
+        Session.Find(Of ComboBox)(position, "cboPostionStatus").SelectedIndex = 1
+        Session.Find(Of Button)(position, "btnPositionSve").PerformClick()
+        Assert.Equal(CStr(line.SelectedValue), Scalar("select lineid from lib_ptposition where positionnamethai=:n", New SQLParam(":n", name)))
+        position.Close()
+    End Sub
+
+    <Fact>
     Public Sub M07_ALoanRuleIsMergedForTheTickedBranchTypeAndClass()
         Dim rule As New PolicyManagement.FrmPOCirAddCirpolicy(PolicyManagement.OpenMode.New_Record)
         rule.Show()
