@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The layout of FrmPOAcqMain, whose designer pieces hold only its fields: the tab pages in
-''' their tab controls, each page's controls flowing in the order they were declared, tool strip
-''' items in their strips, grid columns in the grid the code reads them from.
+''' their tab controls in the order the tab handlers read them, each page's lists, forms and tool
+''' strips where its handlers look for them, grid columns in the grid the code reads them from.
 ''' </summary>
 Partial Class FrmPOAcqMain
     <System.Diagnostics.DebuggerStepThrough()>
@@ -931,754 +931,337 @@ Partial Class FrmPOAcqMain
         Me.colCurID.Name = "colCurID"
         Me.colCurUrl = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.colCurUrl.Name = "colCurUrl"
-        Dim flows As New Dictionary(Of Control, FlowLayoutPanel)
-        Dim place As Action(Of Control, Control, Boolean) = Sub(host, c, breakAfter)
-                                                              If Not flows.ContainsKey(host) Then
-                                                                  flows(host) = New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True, .WrapContents = True}
-                                                                  host.Controls.Add(flows(host))
-                                                              End If
-                                                              flows(host).Controls.Add(c)
-                                                              flows(host).SetFlowBreak(c, breakAfter)
+        Me.ชื่อเอกสาร = New System.Windows.Forms.Label()
+        Me.ชื่อเอกสาร.Name = "ชื่อเอกสาร"
+        Me.เลขที่เอกสาร = New System.Windows.Forms.Label()
+        Me.เลขที่เอกสาร.Name = "เลขที่เอกสาร"
+        Me.วันที่พิมพ์ = New System.Windows.Forms.Label()
+        Me.วันที่พิมพ์.Name = "วันที่พิมพ์"
+        Me.โลโก้หน่วยงาน = New System.Windows.Forms.PictureBox()
+        Me.โลโก้หน่วยงาน.Name = "โลโก้หน่วยงาน"
+        ' A tab page goes into its tab control in the index order the SelectedIndexChanged
+        ' handlers read; a docked control that fills goes in before the edges around it (the one
+        ' added last docks first).
+        Dim page As Action(Of TabControl, TabPage, String) = Sub(tc, tp, text)
+                                                                tp.Text = text
+                                                                tc.TabPages.Add(tp)
+                                                            End Sub
+        Dim dock As Action(Of Control, Control, DockStyle) = Sub(host, c, d)
+                                                                c.Dock = d
+                                                                host.Controls.Add(c)
+                                                            End Sub
+        Dim grid As Action(Of Control, DataGridView) = Sub(host, g)
+                                                          g.AllowUserToAddRows = False
+                                                          g.RowHeadersVisible = False
+                                                          g.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+                                                          dock(host, g, DockStyle.Fill)
+                                                      End Sub
+        ' Caption and field rows; a row without a caption of its own takes an empty one.
+        Dim form As Action(Of Control, TableLayoutPanel) = Sub(host, t)
+                                                              t.ColumnCount = 2
+                                                              t.AutoSize = True
+                                                              t.Padding = New Padding(6)
+                                                              t.GrowStyle = TableLayoutPanelGrowStyle.AddRows
+                                                              dock(host, t, DockStyle.Top)
                                                           End Sub
+        Dim field As Action(Of TableLayoutPanel, Label, String, Control) = Sub(t, l, text, c)
+                                                                              If l Is Nothing Then l = New Label
+                                                                              l.Text = text
+                                                                              l.AutoSize = True
+                                                                              l.Anchor = AnchorStyles.Left
+                                                                              t.Controls.Add(l)
+                                                                              t.Controls.Add(c)
+                                                                          End Sub
+        ' A row of buttons or options, each sized to its caption.
+        Dim row As Func(Of Control(), FlowLayoutPanel) = Function(cs)
+                                                            Dim f As New FlowLayoutPanel With {.AutoSize = True, .WrapContents = False}
+                                                            For Each c As Control In cs
+                                                                If TypeOf c Is ButtonBase Then c.AutoSize = True
+                                                                f.Controls.Add(c)
+                                                            Next
+                                                            Return f
+                                                        End Function
+        Dim caption As Action(Of Control, String) = Sub(c, text)
+                                                       c.Text = text
+                                                       c.AutoSize = True
+                                                   End Sub
+        Dim tools As Action(Of Control, ToolStrip, ToolStripItem(), String()) = Sub(host, ts, items, texts)
+                                                                                    For i As Integer = 0 To items.Length - 1
+                                                                                        items(i).Text = texts(i)
+                                                                                        items(i).DisplayStyle = ToolStripItemDisplayStyle.Text
+                                                                                        ts.Items.Add(items(i))
+                                                                                    Next
+                                                                                    dock(host, ts, DockStyle.Top)
+                                                                                End Sub
+        ' Two lists, the one not chosen above and the chosen one below, the buttons that move the
+        ' ticked rows between them over the lower list.
+        Dim twoLists As Action(Of TabPage, SplitContainer, CheckBox, DataGridView, FlowLayoutPanel, CheckBox, DataGridView) =
+            Sub(tp, sc, chkTop, gTop, buttons, chkBottom, gBottom)
+                sc.Orientation = Orientation.Horizontal
+                sc.Size = New Size(900, 560)
+                sc.SplitterDistance = 260
+                dock(tp, sc, DockStyle.Fill)
+                grid(sc.Panel1, gTop)
+                dock(sc.Panel1, chkTop, DockStyle.Top)
+                grid(sc.Panel2, gBottom)
+                dock(sc.Panel2, chkBottom, DockStyle.Top)
+                dock(sc.Panel2, buttons, DockStyle.Top)
+            End Sub
         Me.TCPOACQMain.Size = New Size(900, 480)
         Me.TCPOACQMain.Dock = DockStyle.Fill
-        Me.TpMatType.Text = "Mat Type"
-        Me.TCPOACQMain.TabPages.Add(Me.TpMatType)
-        Me.ChbACQItem.Text = "ACQ Item"
-        Me.ChbACQItem.AutoSize = True
-        place(Me.TpMatType, Me.ChbACQItem, True)
-        Me.dgvUnSelectMattype.Size = New Size(900, 280)
-        Me.dgvUnSelectMattype.AllowUserToAddRows = False
-        Me.dgvUnSelectMattype.RowHeadersVisible = False
-        Me.dgvUnSelectMattype.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-        place(Me.TpMatType, Me.dgvUnSelectMattype, True)
-        Me.btnDeSelect.Text = "De Select"
-        Me.btnDeSelect.AutoSize = True
-        place(Me.TpMatType, Me.btnDeSelect, True)
-        Me.btnSelect.Text = "Select"
-        Me.btnSelect.AutoSize = True
-        place(Me.TpMatType, Me.btnSelect, True)
-        Me.ChbAllItem.Text = "All Item"
-        Me.ChbAllItem.AutoSize = True
-        place(Me.TpMatType, Me.ChbAllItem, True)
-        Me.dgvSelectedMatType.Size = New Size(900, 280)
-        Me.dgvSelectedMatType.AllowUserToAddRows = False
-        Me.dgvSelectedMatType.RowHeadersVisible = False
-        Me.dgvSelectedMatType.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-        place(Me.TpMatType, Me.dgvSelectedMatType, True)
-        Me.TpLang.Text = "Lang"
-        Me.TCPOACQMain.TabPages.Add(Me.TpLang)
-        Me.CheckBox1.Text = "Check Box 1"
-        Me.CheckBox1.AutoSize = True
-        place(Me.TpLang, Me.CheckBox1, True)
-        Me.dgvUnSelectLang.Size = New Size(900, 280)
-        Me.dgvUnSelectLang.AllowUserToAddRows = False
-        Me.dgvUnSelectLang.RowHeadersVisible = False
-        Me.dgvUnSelectLang.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-        place(Me.TpLang, Me.dgvUnSelectLang, True)
-        Me.btnDeSelectLang.Text = "De Select Lang"
-        Me.btnDeSelectLang.AutoSize = True
-        place(Me.TpLang, Me.btnDeSelectLang, True)
-        Me.CheckBox2.Text = "Check Box 2"
-        Me.CheckBox2.AutoSize = True
-        place(Me.TpLang, Me.CheckBox2, True)
-        Me.dgvSelectedLang.Size = New Size(900, 280)
-        Me.dgvSelectedLang.AllowUserToAddRows = False
-        Me.dgvSelectedLang.RowHeadersVisible = False
-        Me.dgvSelectedLang.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-        place(Me.TpLang, Me.dgvSelectedLang, True)
-        Me.TpPriority.Text = "Priority"
-        Me.TCPOACQMain.TabPages.Add(Me.TpPriority)
-        Me.dgvPriority.Size = New Size(900, 280)
-        Me.dgvPriority.AllowUserToAddRows = False
-        Me.dgvPriority.RowHeadersVisible = False
-        Me.dgvPriority.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-        place(Me.TpPriority, Me.dgvPriority, True)
-        Me.tspPriority.Dock = DockStyle.Top
-        Me.TpPriority.Controls.Add(Me.tspPriority)
-        Me.tsbAddPriority.Text = "Add Priority"
-        Me.tsbAddPriority.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.tspPriority.Items.Add(Me.tsbAddPriority)
-        Me.tspPriority.Items.Add(Me.ToolStripSeparator1)
-        Me.tslResMemberType.Text = "Res Member Type"
-        Me.tspPriority.Items.Add(Me.tslResMemberType)
-        Me.tsbDelPriority.Text = "Del Priority"
-        Me.tsbDelPriority.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.tspPriority.Items.Add(Me.tsbDelPriority)
-        Me.btnDownPriority.Text = "Down Priority"
-        Me.btnDownPriority.AutoSize = True
-        place(Me.TpPriority, Me.btnDownPriority, True)
-        Me.btnUpPriority.Text = "Up Priority"
-        Me.btnUpPriority.AutoSize = True
-        place(Me.TpPriority, Me.btnUpPriority, True)
-        Me.Label3.Text = "Subject"
-        Me.Label3.AutoSize = True
-        place(Me.TpPriority, Me.Label3, False)
-        Me.tpPosition.Text = "Position"
-        Me.TCPOACQMain.TabPages.Add(Me.tpPosition)
-        Me.dgvAcqPosition.Size = New Size(900, 280)
-        Me.dgvAcqPosition.AllowUserToAddRows = False
-        Me.dgvAcqPosition.RowHeadersVisible = False
-        Me.dgvAcqPosition.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-        place(Me.tpPosition, Me.dgvAcqPosition, True)
-        Me.tpTemplate.Text = "Template"
-        Me.TCPOACQMain.TabPages.Add(Me.tpTemplate)
-        Me.Label6.Text = "Subject"
-        Me.Label6.AutoSize = True
-        place(Me.tpTemplate, Me.Label6, False)
-        Me.txtSubject.Width = 220
-        place(Me.tpTemplate, Me.txtSubject, True)
-        Me.Label4.Text = "txtbody"
-        Me.Label4.AutoSize = True
-        place(Me.tpTemplate, Me.Label4, False)
-        Me.Label7.Text = "txtbody"
-        Me.Label7.AutoSize = True
-        place(Me.tpTemplate, Me.Label7, False)
-        Me.Label8.Text = "txtbody"
-        Me.Label8.AutoSize = True
-        place(Me.tpTemplate, Me.Label8, False)
-        Me.txtbody.Width = 220
-        place(Me.tpTemplate, Me.txtbody, True)
-        Me.txtPatron.Width = 220
-        place(Me.tpTemplate, Me.txtPatron, True)
-        Me.txtfooter.Width = 220
-        place(Me.tpTemplate, Me.txtfooter, True)
-        Me.txtPosition.Width = 220
-        place(Me.tpTemplate, Me.txtPosition, True)
-        Me.Label9.Text = "ACQ Cash Normal"
-        Me.Label9.AutoSize = True
-        place(Me.tpTemplate, Me.Label9, False)
-        Me.tpCashPolicy.Text = "Cash Policy"
-        Me.TCPOACQMain.TabPages.Add(Me.tpCashPolicy)
-        Me.txtACQCashNormal.Width = 220
-        place(Me.tpCashPolicy, Me.txtACQCashNormal, True)
-        Me.lblACQPriorityName.Text = "ACQ Priority Name"
-        Me.lblACQPriorityName.AutoSize = True
-        place(Me.tpCashPolicy, Me.lblACQPriorityName, False)
-        Me.lblACQPriorityDesc.Text = "ACQ Priority Desc"
-        Me.lblACQPriorityDesc.AutoSize = True
-        place(Me.tpCashPolicy, Me.lblACQPriorityDesc, False)
-        Me.txtACQCashMaxLimit.Width = 220
-        place(Me.tpCashPolicy, Me.txtACQCashMaxLimit, True)
-        Me.btnDeleteCashPolicy.Text = "Delete Cash Policy"
-        Me.btnDeleteCashPolicy.AutoSize = True
-        place(Me.tpCashPolicy, Me.btnDeleteCashPolicy, True)
-        Me.btnSaveCashPolicy.Text = "Save Cash Policy"
-        Me.btnSaveCashPolicy.AutoSize = True
-        place(Me.tpCashPolicy, Me.btnSaveCashPolicy, True)
-        Me.Label10.Text = "Max Amount"
-        Me.Label10.AutoSize = True
-        place(Me.tpCashPolicy, Me.Label10, False)
-        Me.Label11.Text = "Max Amount"
-        Me.Label11.AutoSize = True
-        place(Me.tpCashPolicy, Me.Label11, False)
-        Me.Label12.Text = "Max Amount"
-        Me.Label12.AutoSize = True
-        place(Me.tpCashPolicy, Me.Label12, False)
-        Me.tabSubCash.Size = New Size(900, 480)
-        place(Me.tpCashPolicy, Me.tabSubCash, True)
-        Me.tbCash.Text = "Cash"
-        Me.tabSubCash.TabPages.Add(Me.tbCash)
-        Me.tbOrder.Text = "Order"
-        Me.tabSubCash.TabPages.Add(Me.tbOrder)
-        Me.tbRepeat.Text = "Repeat"
-        Me.tabSubCash.TabPages.Add(Me.tbRepeat)
-        Me.lblMaxRepeat.Text = "Max Repeat"
-        Me.lblMaxRepeat.AutoSize = True
-        place(Me.tbRepeat, Me.lblMaxRepeat, False)
-        Me.rbtNotApprove.Text = "Not Approve"
-        Me.rbtNotApprove.AutoSize = True
-        place(Me.tbRepeat, Me.rbtNotApprove, True)
-        Me.Label5.Text = "Max Amount"
-        Me.Label5.AutoSize = True
-        place(Me.tbRepeat, Me.Label5, False)
-        Me.rbtApprove.Text = "Approve"
-        Me.rbtApprove.AutoSize = True
-        place(Me.tbRepeat, Me.rbtApprove, True)
-        Me.txtMaxAmount.Width = 220
-        place(Me.tbRepeat, Me.txtMaxAmount, True)
-        Me.lblMaxrepeat2.Text = "Maxrepeat 2"
-        Me.lblMaxrepeat2.AutoSize = True
-        place(Me.tbRepeat, Me.lblMaxrepeat2, False)
-        Me.btnAddMaxRepeat.Text = "Add Max Repeat"
-        Me.btnAddMaxRepeat.AutoSize = True
-        place(Me.tbRepeat, Me.btnAddMaxRepeat, True)
-        Me.btnDeleteMaxRepeat.Text = "Delete Max Repeat"
-        Me.btnDeleteMaxRepeat.AutoSize = True
-        place(Me.tbRepeat, Me.btnDeleteMaxRepeat, True)
-        Me.Label13.Text = "Approve"
-        Me.Label13.AutoSize = True
-        place(Me.tbRepeat, Me.Label13, False)
-        Me.Label14.Text = "Approve"
-        Me.Label14.AutoSize = True
-        place(Me.tbRepeat, Me.Label14, False)
-        Me.Label16.Text = "Approve"
-        Me.Label16.AutoSize = True
-        place(Me.tbRepeat, Me.Label16, False)
-        Me.rbtorderUse.Text = "rbtorder Use"
-        Me.rbtorderUse.AutoSize = True
-        place(Me.tbRepeat, Me.rbtorderUse, True)
-        Me.rbtOrderNouse.Text = "Order Nouse"
-        Me.rbtOrderNouse.AutoSize = True
-        place(Me.tbRepeat, Me.rbtOrderNouse, True)
-        Me.txtApprove.Width = 220
-        place(Me.tbRepeat, Me.txtApprove, True)
-        Me.txtOrder.Width = 220
-        place(Me.tbRepeat, Me.txtOrder, True)
-        Me.Label17.Text = "Check Box 3"
-        Me.Label17.AutoSize = True
-        place(Me.tbRepeat, Me.Label17, False)
-        Me.Label18.Text = "Check Box 3"
-        Me.Label18.AutoSize = True
-        place(Me.tbRepeat, Me.Label18, False)
-        Me.btnSaveOrder.Text = "Save Order"
-        Me.btnSaveOrder.AutoSize = True
-        place(Me.tbRepeat, Me.btnSaveOrder, True)
-        Me.btnDelOrder.Text = "Del Order"
-        Me.btnDelOrder.AutoSize = True
-        place(Me.tbRepeat, Me.btnDelOrder, True)
-        Me.tbStatus.Text = "Status"
-        Me.tabSubCash.TabPages.Add(Me.tbStatus)
-        Me.CheckBox3.Text = "Check Box 3"
-        Me.CheckBox3.AutoSize = True
-        place(Me.tbStatus, Me.CheckBox3, True)
-        Me.dgvUnselectStatus.Size = New Size(900, 280)
-        Me.dgvUnselectStatus.AllowUserToAddRows = False
-        Me.dgvUnselectStatus.RowHeadersVisible = False
-        Me.dgvUnselectStatus.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-        place(Me.tbStatus, Me.dgvUnselectStatus, True)
-        Me.btnUnSelectStatus.Text = "Un Select Status"
-        Me.btnUnSelectStatus.AutoSize = True
-        place(Me.tbStatus, Me.btnUnSelectStatus, True)
-        Me.btnSelectStatus.Text = "Select Status"
-        Me.btnSelectStatus.AutoSize = True
-        place(Me.tbStatus, Me.btnSelectStatus, True)
-        Me.CheckBox4.Text = "Check Box 4"
-        Me.CheckBox4.AutoSize = True
-        place(Me.tbStatus, Me.CheckBox4, True)
-        Me.dgvSelectedStatus.Size = New Size(900, 280)
-        Me.dgvSelectedStatus.AllowUserToAddRows = False
-        Me.dgvSelectedStatus.RowHeadersVisible = False
-        Me.dgvSelectedStatus.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-        place(Me.tbStatus, Me.dgvSelectedStatus, True)
-        Me.Label15.Text = "Date Time Start A"
-        Me.Label15.AutoSize = True
-        place(Me.tbStatus, Me.Label15, False)
-        Me.Label21.Text = "Date Time Start A"
-        Me.Label21.AutoSize = True
-        place(Me.tbStatus, Me.Label21, False)
-        Me.Label22.Text = "Date Time Start A"
-        Me.Label22.AutoSize = True
-        place(Me.tbStatus, Me.Label22, False)
-        Me.rbtUseCash.Text = "Use Cash"
-        Me.rbtUseCash.AutoSize = True
-        place(Me.tbStatus, Me.rbtUseCash, True)
-        Me.rbtNouseCash.Text = "Nouse Cash"
-        Me.rbtNouseCash.AutoSize = True
-        place(Me.tbStatus, Me.rbtNouseCash, True)
-        Me.Label23.Text = "Date Time Start A"
-        Me.Label23.AutoSize = True
-        place(Me.tbStatus, Me.Label23, False)
-        Me.tbCycle.Text = "Cycle"
-        Me.tabSubCash.TabPages.Add(Me.tbCycle)
-        Me.btnSuggCycle.Text = "Sugg Cycle"
-        Me.btnSuggCycle.AutoSize = True
-        place(Me.tbCycle, Me.btnSuggCycle, True)
-        Me.Label26.Text = "Date Time Start A"
-        Me.Label26.AutoSize = True
-        place(Me.tbCycle, Me.Label26, False)
-        Me.Label24.Text = "Date Time Start A"
-        Me.Label24.AutoSize = True
-        place(Me.tbCycle, Me.Label24, False)
-        place(Me.tbCycle, Me.DateTimeStartA, True)
-        Me.txtDayPeriodA.Width = 220
-        place(Me.tbCycle, Me.txtDayPeriodA, True)
-        Me.Label25.Text = "Check Box 6"
-        Me.Label25.AutoSize = True
-        place(Me.tbCycle, Me.Label25, False)
-        Me.btnDelCycle.Text = "Del Cycle"
-        Me.btnDelCycle.AutoSize = True
-        place(Me.tbCycle, Me.btnDelCycle, True)
-        Me.btnSaveCycle.Text = "Save Cycle"
-        Me.btnSaveCycle.AutoSize = True
-        place(Me.tbCycle, Me.btnSaveCycle, True)
-        Me.dtgvSugg.Size = New Size(900, 280)
-        Me.dtgvSugg.AllowUserToAddRows = False
-        Me.dtgvSugg.RowHeadersVisible = False
-        Me.dtgvSugg.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-        place(Me.tbCycle, Me.dtgvSugg, True)
-        Me.tbClaim.Text = "Claim"
-        Me.tabSubCash.TabPages.Add(Me.tbClaim)
-        Me.cmdDeClaimA.Text = "cmd De Claim A"
-        Me.cmdDeClaimA.AutoSize = True
-        place(Me.tbClaim, Me.cmdDeClaimA, True)
-        Me.cmdAddClaimA.Text = "cmd Add Claim A"
-        Me.cmdAddClaimA.AutoSize = True
-        place(Me.tbClaim, Me.cmdAddClaimA, True)
-        Me.dtgvClaimPolicy.Size = New Size(900, 280)
-        Me.dtgvClaimPolicy.AllowUserToAddRows = False
-        Me.dtgvClaimPolicy.RowHeadersVisible = False
-        Me.dtgvClaimPolicy.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-        place(Me.tbClaim, Me.dtgvClaimPolicy, True)
-        Me.tabSubExamine.Size = New Size(900, 480)
-        place(Me.tbClaim, Me.tabSubExamine, True)
-        Me.tbTeamPosition.Text = "Team Position"
-        Me.tabSubExamine.TabPages.Add(Me.tbTeamPosition)
-        Me.tbTeam.Text = "Team"
-        Me.tabSubExamine.TabPages.Add(Me.tbTeam)
-        Me.tbSugPos.Text = "Sug Pos"
-        Me.tabSubExamine.TabPages.Add(Me.tbSugPos)
-        Me.CheckBox6.Text = "Check Box 6"
-        Me.CheckBox6.AutoSize = True
-        place(Me.tbSugPos, Me.CheckBox6, True)
-        Me.dgvSelectedSugPosition.Size = New Size(900, 280)
-        Me.dgvSelectedSugPosition.AllowUserToAddRows = False
-        Me.dgvSelectedSugPosition.RowHeadersVisible = False
-        Me.dgvSelectedSugPosition.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-        place(Me.tbSugPos, Me.dgvSelectedSugPosition, True)
-        Me.dgvExamineInTeam.Size = New Size(900, 280)
-        Me.dgvExamineInTeam.AllowUserToAddRows = False
-        Me.dgvExamineInTeam.RowHeadersVisible = False
-        Me.dgvExamineInTeam.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-        place(Me.tbSugPos, Me.dgvExamineInTeam, True)
-        Me.ToolStrip3.Dock = DockStyle.Top
-        Me.tbSugPos.Controls.Add(Me.ToolStrip3)
-        Me.ToolStripButton3.Text = "Tool Strip Button 3"
-        Me.ToolStripButton3.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.ToolStrip3.Items.Add(Me.ToolStripButton3)
-        Me.ToolStripLabel1.Text = "Tool Strip Label 1"
-        Me.ToolStrip3.Items.Add(Me.ToolStripLabel1)
-        Me.ToolStrip5.Dock = DockStyle.Top
-        Me.tbSugPos.Controls.Add(Me.ToolStrip5)
-        Me.ToolStripButton4.Text = "Tool Strip Button 4"
-        Me.ToolStripButton4.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.ToolStrip5.Items.Add(Me.ToolStripButton4)
-        Me.ToolStrip5.Items.Add(Me.ToolStripSeparator2)
-        Me.ToolStripLabel5.Text = "Tool Strip Label 5"
-        Me.ToolStrip5.Items.Add(Me.ToolStripLabel5)
-        Me.ToolStripButton6.Text = "Tool Strip Button 6"
-        Me.ToolStripButton6.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.ToolStrip5.Items.Add(Me.ToolStripButton6)
-        Me.dgvDocList.Size = New Size(900, 280)
-        Me.dgvDocList.AllowUserToAddRows = False
-        Me.dgvDocList.RowHeadersVisible = False
-        Me.dgvDocList.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-        place(Me.tbSugPos, Me.dgvDocList, True)
-        Me.Label35.Text = "Claim Period"
-        Me.Label35.AutoSize = True
-        place(Me.tbSugPos, Me.Label35, False)
-        Me.Label37.Text = "Claim Period"
-        Me.Label37.AutoSize = True
-        place(Me.tbSugPos, Me.Label37, False)
-        Me.txtClaimPeriod.Width = 220
-        place(Me.tbSugPos, Me.txtClaimPeriod, True)
-        Me.Label36.Text = "MAXTIMESA"
-        Me.Label36.AutoSize = True
-        place(Me.tbSugPos, Me.Label36, False)
-        Me.Label27.Text = "MAXTIMESA"
-        Me.Label27.AutoSize = True
-        place(Me.tbSugPos, Me.Label27, False)
-        Me.txtMAXTIMESA.Width = 220
-        place(Me.tbSugPos, Me.txtMAXTIMESA, True)
-        Me.Label28.Text = "Doc Name"
-        Me.Label28.AutoSize = True
-        place(Me.tbSugPos, Me.Label28, False)
-        Me.BtnClamOk.Text = "Clam Ok"
-        Me.BtnClamOk.AutoSize = True
-        place(Me.tbSugPos, Me.BtnClamOk, True)
-        Me.Label38.Text = "Doc Name"
-        Me.Label38.AutoSize = True
-        place(Me.tbSugPos, Me.Label38, False)
-        Me.txtDocName.Width = 220
-        place(Me.tbSugPos, Me.txtDocName, True)
-        Me.Label39.Text = "Tel"
-        Me.Label39.AutoSize = True
-        place(Me.tbSugPos, Me.Label39, False)
-        Me.btnClearCycle.Text = "Clear Cycle"
-        Me.btnClearCycle.AutoSize = True
-        place(Me.tbSugPos, Me.btnClearCycle, True)
-        Me.txtTel.Width = 220
-        place(Me.tbSugPos, Me.txtTel, True)
-        Me.txtFax.Width = 220
-        place(Me.tbSugPos, Me.txtFax, True)
-        Me.Label40.Text = "Doc Lang"
-        Me.Label40.AutoSize = True
-        place(Me.tbSugPos, Me.Label40, False)
-        Me.Label41.Text = "Doc Lang"
-        Me.Label41.AutoSize = True
-        place(Me.tbSugPos, Me.Label41, False)
-        Me.ToolStrip4.Dock = DockStyle.Top
-        Me.tbSugPos.Controls.Add(Me.ToolStrip4)
-        Me.tsbAddPosition.Text = "Add Position"
-        Me.tsbAddPosition.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.ToolStrip4.Items.Add(Me.tsbAddPosition)
-        Me.ToolStripLabel4.Text = "Tool Strip Label 4"
-        Me.ToolStrip4.Items.Add(Me.ToolStripLabel4)
-        Me.Label42.Text = "Doc Lang"
-        Me.Label42.AutoSize = True
-        place(Me.tbSugPos, Me.Label42, False)
-        Me.cmbDocLang.Width = 220
-        place(Me.tbSugPos, Me.cmbDocLang, True)
-        Me.Label43.Text = "Doc Type"
-        Me.Label43.AutoSize = True
-        place(Me.tbSugPos, Me.Label43, False)
-        Me.cmbDocType.Width = 220
-        place(Me.tbSugPos, Me.cmbDocType, True)
-        Me.ToolStrip1.Dock = DockStyle.Top
-        Me.tbSugPos.Controls.Add(Me.ToolStrip1)
-        Me.ToolStripButton1.Text = "Tool Strip Button 1"
-        Me.ToolStripButton1.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.ToolStrip1.Items.Add(Me.ToolStripButton1)
-        Me.tabSubDoc.Size = New Size(900, 480)
-        place(Me.tbSugPos, Me.tabSubDoc, True)
-        Me.TabPage1.Text = "Page 1"
-        Me.tabSubDoc.TabPages.Add(Me.TabPage1)
-        Me.TabPage2.Text = "Page 2"
-        Me.tabSubDoc.TabPages.Add(Me.TabPage2)
-        Me.tbSerial.Text = "Serial"
-        Me.tabSubDoc.TabPages.Add(Me.tbSerial)
-        Me.Label44.Text = "Doc Location"
-        Me.Label44.AutoSize = True
-        place(Me.tbSerial, Me.Label44, False)
-        Me.cmbDocLocation.Width = 220
-        place(Me.tbSerial, Me.cmbDocLocation, True)
-        Me.btnAddDocLocation.Text = "Add Doc Location"
+
+        page(Me.TCPOACQMain, Me.TpMatType, "ประเภทวัสดุ")
+        caption(Me.ChbACQItem, "ประเภทวัสดุที่ยังไม่จัดซื้อ (เลือกทั้งหมด)")
+        caption(Me.ChbAllItem, "ประเภทวัสดุที่จัดซื้อได้ (เลือกทั้งหมด)")
+        Me.btnSelect.Text = "จัดซื้อได้ ▼"
+        Me.btnDeSelect.Text = "▲ ไม่จัดซื้อ"
+        twoLists(Me.TpMatType, Me.SplitContainer1, Me.ChbACQItem, Me.dgvUnSelectMattype, row({Me.btnSelect, Me.btnDeSelect}), Me.ChbAllItem, Me.dgvSelectedMatType)
+
+        page(Me.TCPOACQMain, Me.TpLang, "ภาษา")
+        caption(Me.CheckBox1, "ภาษาที่ยังไม่จัดซื้อ (เลือกทั้งหมด)")
+        caption(Me.CheckBox2, "ภาษาที่จัดซื้อได้ (เลือกทั้งหมด)")
+        Me.btnSelectLang.Text = "จัดซื้อได้ ▼"
+        Me.btnDeSelectLang.Text = "▲ ไม่จัดซื้อ"
+        twoLists(Me.TpLang, Me.SplitContainer2, Me.CheckBox1, Me.dgvUnSelectLang, row({Me.btnSelectLang, Me.btnDeSelectLang}), Me.CheckBox2, Me.dgvSelectedLang)
+
+        page(Me.TCPOACQMain, Me.TpPriority, "ระดับความต้องการ")
+        grid(Me.TpPriority, Me.dgvPriority)
+        Me.btnUpPriority.Text = "เลื่อนขึ้น ▲"
+        Me.btnDownPriority.Text = "เลื่อนลง ▼"
+        Dim priorityMoves As FlowLayoutPanel = row({Me.btnUpPriority, Me.btnDownPriority})
+        priorityMoves.FlowDirection = FlowDirection.TopDown
+        dock(Me.TpPriority, priorityMoves, DockStyle.Right)
+        tools(Me.TpPriority, Me.tspPriority, {Me.tsbAddPriority}, {"เพิ่มระดับความต้องการ"})
+
+        page(Me.TCPOACQMain, Me.tpPosition, "กรรมการตรวจรับ")
+        dock(Me.tpPosition, Me.tabSubExamine, DockStyle.Fill)
+        page(Me.tabSubExamine, Me.tbTeamPosition, "ตำแหน่งกรรมการตรวจรับ")
+        grid(Me.tbTeamPosition, Me.dgvAcqPosition)
+        tools(Me.tbTeamPosition, Me.ToolStrip4, {Me.tsbAddPosition}, {"เพิ่มตำแหน่ง"})
+        page(Me.tabSubExamine, Me.tbTeam, "กลุ่มตรวจรับพัสดุ")
+        grid(Me.tbTeam, Me.dgvExaimeTeam)
+        Me.dgvExamineInTeam.Height = 220
+        grid(Me.tbTeam, Me.dgvExamineInTeam)
+        Me.dgvExamineInTeam.Dock = DockStyle.Bottom
+        tools(Me.tbTeam, Me.ToolStrip3, {Me.ToolStripButton3}, {"เพิ่มกลุ่มตรวจรับ"})
+
+        page(Me.TCPOACQMain, Me.tpTemplate, "แบบฟอร์มเอกสาร")
+        dock(Me.tpTemplate, Me.tabSubDoc, DockStyle.Fill)
+        page(Me.tabSubDoc, Me.TabPage1, "เอกสาร")
+        ' The editor: editpanel opens and closes the text boxes of the table in pnldata.
+        dock(Me.TabPage1, Me.pnldata, DockStyle.Fill)
+        form(Me.pnldata, Me.TableLayoutPanel1)
+        For Each t As TextBox In {Me.txtDocName, Me.txtSubject, Me.txtPatron, Me.txtbody, Me.txtfooter, Me.txtPosition, Me.txtTel, Me.txtFax, Me.lblDescription}
+            t.Width = 460
+        Next
+        For Each t As TextBox In {Me.txtPatron, Me.txtbody, Me.txtfooter, Me.txtPosition, Me.lblDescription}
+            t.Multiline = True
+            t.ScrollBars = ScrollBars.Vertical
+            t.Height = 40
+        Next
+        Me.txtbody.Height = 140
+        Me.txtbody.AcceptsTab = True
+        Me.lblDescription.ReadOnly = True
+        field(Me.TableLayoutPanel1, Me.Label38, "ชื่อเอกสาร", Me.txtDocName)
+        field(Me.TableLayoutPanel1, Me.Label6, "เรื่อง", Me.txtSubject)
+        field(Me.TableLayoutPanel1, Me.Label4, "เรียน", Me.txtPatron)
+        field(Me.TableLayoutPanel1, Me.Label7, "เนื้อความ", Me.txtbody)
+        field(Me.TableLayoutPanel1, Me.Label8, "คำลงท้าย", Me.txtfooter)
+        field(Me.TableLayoutPanel1, Me.Label9, "ตำแหน่งผู้ลงนาม", Me.txtPosition)
+        field(Me.TableLayoutPanel1, Me.Label39, "โทรศัพท์", Me.txtTel)
+        field(Me.TableLayoutPanel1, Me.Label40, "โทรสาร", Me.txtFax)
+        field(Me.TableLayoutPanel1, Me.Label41, "คำอธิบาย", Me.lblDescription)
+        tools(Me.TabPage1, Me.ToolStrip7, {Me.tsbSave}, {"บันทึก"})
+        ' The list of templates on the left, filtered by branch, language and type.
+        Me.Panel11.Width = 460
+        dock(Me.TabPage1, Me.Panel11, DockStyle.Left)
+        grid(Me.Panel11, Me.dgvDocList)
+        Me.pnlDocLang.Height = 120
+        dock(Me.Panel11, Me.pnlDocLang, DockStyle.Top)
+        form(Me.pnlDocLang, Me.TableLayoutPanel8)
+        For Each c As ComboBox In {Me.cmbDocLocation, Me.cmbDocLang, Me.cmbDocType}
+            c.DropDownStyle = ComboBoxStyle.DropDownList
+            c.Width = 200
+        Next
+        ' Load_Document reads the language and type by index: ไทย 'tha', อังกฤษ 'en', ทั้งหมด
+        ' no filter; เอกสาร doctype 1, อีเมล doctype 2, ทั้งหมด no filter.
+        Me.cmbDocLang.Items.AddRange(New Object() {"ไทย", "อังกฤษ", "ทั้งหมด"})
+        Me.cmbDocType.Items.AddRange(New Object() {"เอกสาร", "อีเมล", "ทั้งหมด"})
+        Me.btnAddDocLocation.Text = "สร้างแบบฟอร์มให้สาขา"
         Me.btnAddDocLocation.AutoSize = True
-        place(Me.tbSerial, Me.btnAddDocLocation, True)
-        place(Me.tbSerial, Me.nFontsize, True)
-        Me.btnFont.Text = "Font"
-        Me.btnFont.AutoSize = True
-        place(Me.tbSerial, Me.btnFont, True)
-        Me.txtFontname.Width = 220
-        place(Me.tbSerial, Me.txtFontname, True)
-        Me.Label45.Text = "n Logo Height"
-        Me.Label45.AutoSize = True
-        place(Me.tbSerial, Me.Label45, False)
-        Me.Label46.Text = "n Logo Height"
-        Me.Label46.AutoSize = True
-        place(Me.tbSerial, Me.Label46, False)
-        Me.Label47.Text = "n Logo Height"
-        Me.Label47.AutoSize = True
-        place(Me.tbSerial, Me.Label47, False)
-        Me.Label48.Text = "n Logo Height"
-        Me.Label48.AutoSize = True
-        place(Me.tbSerial, Me.Label48, False)
-        Me.Label49.Text = "n Logo Height"
-        Me.Label49.AutoSize = True
-        place(Me.tbSerial, Me.Label49, False)
-        place(Me.tbSerial, Me.nLogoHeight, True)
-        place(Me.tbSerial, Me.nLogoWidth, True)
-        Me.Label50.Text = "n Page W"
-        Me.Label50.AutoSize = True
-        place(Me.tbSerial, Me.Label50, False)
-        Me.pbLogo.Size = New Size(120, 90)
-        place(Me.tbSerial, Me.pbLogo, True)
-        Me.tsControl.Dock = DockStyle.Top
-        Me.tbSerial.Controls.Add(Me.tsControl)
-        Me.a_left.Text = "a left"
-        Me.a_left.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.tsControl.Items.Add(Me.a_left)
-        Me.a_center.Text = "a center"
-        Me.a_center.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.tsControl.Items.Add(Me.a_center)
-        Me.a_right.Text = "a right"
-        Me.a_right.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.tsControl.Items.Add(Me.a_right)
-        Me.tsControl.Items.Add(Me.ToolStripSeparator3)
-        Me.bold.Text = "bold"
-        Me.bold.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.tsControl.Items.Add(Me.bold)
-        Me.italic.Text = "italic"
-        Me.italic.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.tsControl.Items.Add(Me.italic)
-        Me.underline.Text = "underline"
-        Me.underline.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.tsControl.Items.Add(Me.underline)
-        Me.undo.Text = "undo"
-        Me.undo.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.tsControl.Items.Add(Me.undo)
-        Me.btnCancel.Text = "Cancel"
-        Me.btnCancel.AutoSize = True
-        place(Me.tbSerial, Me.btnCancel, True)
-        Me.btnSave.Text = "Save"
-        Me.btnSave.AutoSize = True
-        place(Me.tbSerial, Me.btnSave, True)
-        Me.tsControl.Items.Add(Me.ToolStripSeparator4)
-        Me.ToolStripLabel2.Text = "Tool Strip Label 2"
-        Me.tsControl.Items.Add(Me.ToolStripLabel2)
-        Me.tsControl.Items.Add(Me.tsbfontsize)
-        Me.Label51.Text = "n Page W"
-        Me.Label51.AutoSize = True
-        place(Me.tbSerial, Me.Label51, False)
-        Me.Label52.Text = "n Page W"
-        Me.Label52.AutoSize = True
-        place(Me.tbSerial, Me.Label52, False)
-        Me.Label53.Text = "n Page W"
-        Me.Label53.AutoSize = True
-        place(Me.tbSerial, Me.Label53, False)
-        Me.Label57.Text = "n Page W"
-        Me.Label57.AutoSize = True
-        place(Me.tbSerial, Me.Label57, False)
-        Me.Label58.Text = "n Page W"
-        Me.Label58.AutoSize = True
-        place(Me.tbSerial, Me.Label58, False)
-        Me.Label54.Text = "n Page W"
-        Me.Label54.AutoSize = True
-        place(Me.tbSerial, Me.Label54, False)
-        Me.Label55.Text = "n Page W"
-        Me.Label55.AutoSize = True
-        place(Me.tbSerial, Me.Label55, False)
-        Me.Label56.Text = "n Page W"
-        Me.Label56.AutoSize = True
-        place(Me.tbSerial, Me.Label56, False)
-        Me.Label59.Text = "n Page W"
-        Me.Label59.AutoSize = True
-        place(Me.tbSerial, Me.Label59, False)
-        Me.Label60.Text = "n Page W"
-        Me.Label60.AutoSize = True
-        place(Me.tbSerial, Me.Label60, False)
-        place(Me.tbSerial, Me.nPageW, True)
-        place(Me.tbSerial, Me.nPageH, True)
-        place(Me.tbSerial, Me.nEnvelopeW, True)
-        place(Me.tbSerial, Me.nEnvelopeH, True)
-        Me.Label61.Text = "n En Size"
-        Me.Label61.AutoSize = True
-        place(Me.tbSerial, Me.Label61, False)
-        place(Me.tbSerial, Me.nEnSize, True)
-        Me.txtEnFont.Width = 220
-        place(Me.tbSerial, Me.txtEnFont, True)
-        Me.Label63.Text = "Serial Extend"
-        Me.Label63.AutoSize = True
-        place(Me.tbSerial, Me.Label63, False)
-        Me.Label62.Text = "Serial Extend"
-        Me.Label62.AutoSize = True
-        place(Me.tbSerial, Me.Label62, False)
-        Me.Label64.Text = "Serial Extend"
-        Me.Label64.AutoSize = True
-        place(Me.tbSerial, Me.Label64, False)
-        Me.btnEnFont.Text = "En Font"
-        Me.btnEnFont.AutoSize = True
-        place(Me.tbSerial, Me.btnEnFont, True)
-        Me.TabControl1.Size = New Size(900, 480)
-        place(Me.tbSerial, Me.TabControl1, True)
-        Me.TabPage3.Text = "Page 3"
-        Me.TabControl1.TabPages.Add(Me.TabPage3)
-        Me.btnDelExted.Text = "Del Exted"
-        Me.btnDelExted.AutoSize = True
-        place(Me.TabPage3, Me.btnDelExted, True)
-        Me.btnSaveExtend.Text = "Save Extend"
-        Me.btnSaveExtend.AutoSize = True
-        place(Me.TabPage3, Me.btnSaveExtend, True)
-        Me.Label68.Text = "Serial Extend"
-        Me.Label68.AutoSize = True
-        place(Me.TabPage3, Me.Label68, False)
-        Me.txtSerialExtend.Width = 220
-        place(Me.TabPage3, Me.txtSerialExtend, True)
-        Me.Label69.Text = "D CODE5"
-        Me.Label69.AutoSize = True
-        place(Me.TabPage3, Me.Label69, False)
-        Me.Label70.Text = "D CODE5"
-        Me.Label70.AutoSize = True
-        place(Me.TabPage3, Me.Label70, False)
-        Me.TabPage5.Text = "Page 5"
-        Me.TabControl1.TabPages.Add(Me.TabPage5)
-        Me.btnSaveSource.Text = "Save Source"
-        Me.btnSaveSource.AutoSize = True
-        place(Me.TabPage5, Me.btnSaveSource, True)
-        Me.btnDelSource.Text = "Del Source"
-        Me.btnDelSource.AutoSize = True
-        place(Me.TabPage5, Me.btnDelSource, True)
-        Me.Label71.Text = "D CODE5"
-        Me.Label71.AutoSize = True
-        place(Me.TabPage5, Me.Label71, False)
-        Me.Label72.Text = "D CODE5"
-        Me.Label72.AutoSize = True
-        place(Me.TabPage5, Me.Label72, False)
-        Me.Label73.Text = "D CODE5"
-        Me.Label73.AutoSize = True
-        place(Me.TabPage5, Me.Label73, False)
-        Me.Label74.Text = "D CODE5"
-        Me.Label74.AutoSize = True
-        place(Me.TabPage5, Me.Label74, False)
-        Me.Label75.Text = "D CODE5"
-        Me.Label75.AutoSize = True
-        place(Me.TabPage5, Me.Label75, False)
-        Me.Label76.Text = "D CODE5"
-        Me.Label76.AutoSize = True
-        place(Me.TabPage5, Me.Label76, False)
-        Me.Label77.Text = "D CODE5"
-        Me.Label77.AutoSize = True
-        place(Me.TabPage5, Me.Label77, False)
-        Me.Label78.Text = "D CODE5"
-        Me.Label78.AutoSize = True
-        place(Me.TabPage5, Me.Label78, False)
-        Me.Label79.Text = "D CODE5"
-        Me.Label79.AutoSize = True
-        place(Me.TabPage5, Me.Label79, False)
-        Me.Label80.Text = "D CODE5"
-        Me.Label80.AutoSize = True
-        place(Me.TabPage5, Me.Label80, False)
-        Me.Label81.Text = "D CODE5"
-        Me.Label81.AutoSize = True
-        place(Me.TabPage5, Me.Label81, False)
-        Me.Label82.Text = "D CODE5"
-        Me.Label82.AutoSize = True
-        place(Me.TabPage5, Me.Label82, False)
-        Me.Label83.Text = "D CODE5"
-        Me.Label83.AutoSize = True
-        place(Me.TabPage5, Me.Label83, False)
-        Me.Label84.Text = "D CODE5"
-        Me.Label84.AutoSize = True
-        place(Me.TabPage5, Me.Label84, False)
-        Me.D_CODE5.Width = 220
-        place(Me.TabPage5, Me.D_CODE5, True)
-        Me.D_CODE6.Width = 220
-        place(Me.TabPage5, Me.D_CODE6, True)
-        Me.D_CODE3.Width = 220
-        place(Me.TabPage5, Me.D_CODE3, True)
-        Me.D_CODE1.Width = 220
-        place(Me.TabPage5, Me.D_CODE1, True)
-        Me.D_CODE7.Width = 220
-        place(Me.TabPage5, Me.D_CODE7, True)
-        Me.D_CODE9.Width = 220
-        place(Me.TabPage5, Me.D_CODE9, True)
-        Me.D_CODE11.Width = 220
-        place(Me.TabPage5, Me.D_CODE11, True)
-        Me.D_CODE13.Width = 220
-        place(Me.TabPage5, Me.D_CODE13, True)
-        Me.D_CODE4.Width = 220
-        place(Me.TabPage5, Me.D_CODE4, True)
-        Me.D_CODE2.Width = 220
-        place(Me.TabPage5, Me.D_CODE2, True)
-        Me.D_CODE8.Width = 220
-        place(Me.TabPage5, Me.D_CODE8, True)
-        Me.D_CODE10.Width = 220
-        place(Me.TabPage5, Me.D_CODE10, True)
-        Me.D_CODE12.Width = 220
-        place(Me.TabPage5, Me.D_CODE12, True)
-        Me.D_CODE14.Width = 220
-        place(Me.TabPage5, Me.D_CODE14, True)
-        Me.TabPage6.Text = "Page 6"
-        Me.TabControl1.TabPages.Add(Me.TabPage6)
-        Me.CheckBox5.Text = "Check Box 5"
-        Me.CheckBox5.AutoSize = True
-        place(Me.TabPage6, Me.CheckBox5, True)
-        Me.dgvCause.Size = New Size(900, 280)
-        Me.dgvCause.AllowUserToAddRows = False
-        Me.dgvCause.RowHeadersVisible = False
-        Me.dgvCause.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-        place(Me.TabPage6, Me.dgvCause, True)
-        Me.ToolStrip2.Dock = DockStyle.Top
-        Me.TabPage6.Controls.Add(Me.ToolStrip2)
-        Me.ToolStrip7.Dock = DockStyle.Top
-        Me.TabPage6.Controls.Add(Me.ToolStrip7)
-        Me.tsbSave.Text = "Save"
-        Me.tsbSave.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.ToolStrip7.Items.Add(Me.tsbSave)
-        Me.ToolStrip7.Items.Add(Me.ToolStripSeparator7)
-        Me.ToolStripLabel7.Text = "Tool Strip Label 7"
-        Me.ToolStrip7.Items.Add(Me.ToolStripLabel7)
-        Me.ToolStripButton8.Text = "Tool Strip Button 8"
-        Me.ToolStripButton8.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.ToolStrip7.Items.Add(Me.ToolStripButton8)
-        Me.Label1.Text = "Description"
-        Me.Label1.AutoSize = True
-        place(Me.TabPage6, Me.Label1, False)
-        Me.lblDescription.Width = 220
-        place(Me.TabPage6, Me.lblDescription, True)
-        Me.ToolStrip8.Dock = DockStyle.Top
-        Me.TabPage6.Controls.Add(Me.ToolStrip8)
-        Me.tsbAddCurrency.Text = "Add Currency"
-        Me.tsbAddCurrency.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.ToolStrip8.Items.Add(Me.tsbAddCurrency)
-        Me.ToolStrip8.Items.Add(Me.ToolStripSeparator8)
-        Me.ToolStripLabel8.Text = "Tool Strip Label 8"
-        Me.ToolStrip8.Items.Add(Me.ToolStripLabel8)
-        Me.tsbEditCurrency.Text = "Edit Currency"
-        Me.tsbEditCurrency.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.ToolStrip8.Items.Add(Me.tsbEditCurrency)
-        Me.tsbAddCause.Text = "Add Cause"
-        Me.tsbAddCause.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.ToolStrip8.Items.Add(Me.tsbAddCause)
-        Me.ToolStrip8.Items.Add(Me.ToolStripSeparator5)
-        Me.ToolStripLabel3.Text = "Tool Strip Label 3"
-        Me.ToolStrip8.Items.Add(Me.ToolStripLabel3)
-        Me.ToolStripButton5.Text = "Tool Strip Button 5"
-        Me.ToolStripButton5.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.ToolStrip8.Items.Add(Me.ToolStripButton5)
-        Me.Button5.Text = "Button 5"
-        Me.Button5.AutoSize = True
-        place(Me.TabPage6, Me.Button5, True)
-        Me.tbCurrency.Text = "Currency"
-        Me.TabControl1.TabPages.Add(Me.tbCurrency)
-        Me.dgvCurrency.Size = New Size(900, 280)
-        Me.dgvCurrency.AllowUserToAddRows = False
-        Me.dgvCurrency.RowHeadersVisible = False
-        Me.dgvCurrency.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-        place(Me.tbCurrency, Me.dgvCurrency, True)
-        Me.tbEDB.Text = "EDB"
-        Me.TabControl1.TabPages.Add(Me.tbEDB)
-        Me.TabControl2.Size = New Size(900, 480)
-        place(Me.tbEDB, Me.TabControl2, True)
-        Me.TabPage7.Text = "Page 7"
-        Me.TabControl2.TabPages.Add(Me.TabPage7)
-        Me.TabPage8.Text = "Page 8"
-        Me.TabControl2.TabPages.Add(Me.TabPage8)
-        Me.CheckBox7.Text = "Check Box 7"
-        Me.CheckBox7.AutoSize = True
-        place(Me.TabPage8, Me.CheckBox7, True)
-        Me.dgvESuggest.Size = New Size(900, 280)
-        Me.dgvESuggest.AllowUserToAddRows = False
-        Me.dgvESuggest.RowHeadersVisible = False
-        Me.dgvESuggest.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-        place(Me.TabPage8, Me.dgvESuggest, True)
-        Me.ToolStrip6.Dock = DockStyle.Top
-        Me.TabPage8.Controls.Add(Me.ToolStrip6)
-        Me.tsbAddESuggest.Text = "Add E Suggest"
-        Me.tsbAddESuggest.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.ToolStrip6.Items.Add(Me.tsbAddESuggest)
-        Me.ToolStrip6.Items.Add(Me.ToolStripSeparator6)
-        Me.ToolStripLabel6.Text = "Tool Strip Label 6"
-        Me.ToolStrip6.Items.Add(Me.ToolStripLabel6)
-        Me.ToolStripButton7.Text = "Tool Strip Button 7"
-        Me.ToolStripButton7.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.ToolStrip6.Items.Add(Me.ToolStripButton7)
-        Me.Label88.Text = "Warning EDB"
-        Me.Label88.AutoSize = True
-        place(Me.TabPage8, Me.Label88, False)
-        Me.txtWarningEDB.Width = 220
-        place(Me.TabPage8, Me.txtWarningEDB, True)
-        Me.Label89.Text = "Label 89"
-        Me.Label89.AutoSize = True
-        place(Me.TabPage8, Me.Label89, False)
-        Me.Label90.Text = "Label 90"
-        Me.Label90.AutoSize = True
-        place(Me.TabPage8, Me.Label90, False)
-        Me.Button6.Text = "Button 6"
-        Me.Button6.AutoSize = True
-        place(Me.TabPage8, Me.Button6, True)
-        Me.Button8.Text = "Button 8"
-        Me.Button8.AutoSize = True
-        place(Me.TabPage8, Me.Button8, True)
-        Me.dgvExaimeTeam.Size = New Size(900, 280)
-        Me.dgvExaimeTeam.AllowUserToAddRows = False
-        Me.dgvExaimeTeam.RowHeadersVisible = False
-        Me.dgvExaimeTeam.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
-        place(Me.TabPage8, Me.dgvExaimeTeam, True)
-        Me.btnSelectLang.Text = "Select Lang"
-        Me.btnSelectLang.AutoSize = True
-        place(Me.TabPage8, Me.btnSelectLang, True)
-        Me.lblSplit.Text = "Split"
-        Me.lblSplit.AutoSize = True
-        place(Me.TabPage8, Me.lblSplit, False)
+        field(Me.TableLayoutPanel8, Me.Label44, "สาขา", row({Me.cmbDocLocation, Me.btnAddDocLocation}))
+        field(Me.TableLayoutPanel8, Me.Label42, "ภาษา", Me.cmbDocLang)
+        field(Me.TableLayoutPanel8, Me.Label43, "ประเภท", Me.cmbDocType)
+
+        page(Me.tabSubDoc, Me.TabPage2, "ตั้งค่าเอกสาร")
+        ' The header as printed: the logo, the document's name, its number and the print date.
+        Me.GroupBox11.Text = "หัวเอกสาร"
+        dock(Me.TabPage2, Me.GroupBox11, DockStyle.Fill)
+        Me.pnlHeader.BackColor = Color.White
+        dock(Me.GroupBox11, Me.pnlHeader, DockStyle.Fill)
+        Me.pnlLogo.Height = 80
+        For Each l As Label In {Me.ชื่อเอกสาร, Me.เลขที่เอกสาร, Me.วันที่พิมพ์}
+            l.Text = l.Name
+            l.Height = 30
+        Next
+        dock(Me.pnlHeader, Me.วันที่พิมพ์, DockStyle.Top)
+        dock(Me.pnlHeader, Me.เลขที่เอกสาร, DockStyle.Top)
+        dock(Me.pnlHeader, Me.ชื่อเอกสาร, DockStyle.Top)
+        dock(Me.pnlHeader, Me.pnlLogo, DockStyle.Top)
+        Me.โลโก้หน่วยงาน.Width = 80
+        dock(Me.pnlLogo, Me.โลโก้หน่วยงาน, DockStyle.Left)
+        Me.ToolStripLabel2.Text = "ขนาดอักษร"
+        Me.tsbfontsize.Items.AddRange(New Object() {"8", "10", "12", "14", "16", "18", "20", "24", "28"})
+        tools(Me.GroupBox11, Me.tsControl, {Me.a_left, Me.a_center, Me.a_right, Me.ToolStripSeparator3, Me.bold, Me.italic, Me.underline, Me.undo, Me.ToolStripSeparator4, Me.ToolStripLabel2, Me.tsbfontsize},
+              {"ชิดซ้าย", "กึ่งกลาง", "ชิดขวา", "", "ตัวหนา", "ตัวเอียง", "ขีดเส้นใต้", "ตัวปกติ", "", "ขนาดอักษร", ""})
+        ' The page, envelope, font and logo settings on the left.
+        Me.Panel15.Width = 430
+        dock(Me.TabPage2, Me.Panel15, DockStyle.Left)
+        For Each n As NumericUpDown In {Me.nPageW, Me.nPageH, Me.nEnvelopeW, Me.nEnvelopeH, Me.nLogoWidth, Me.nLogoHeight}
+            n.DecimalPlaces = 1
+            n.Increment = 0.5D
+            n.Width = 80
+        Next
+        For Each n As NumericUpDown In {Me.nFontsize, Me.nEnSize}
+            n.Minimum = 6
+            n.Maximum = 72
+            n.Value = 12
+            n.Width = 80
+        Next
+        Me.txtFontname.Width = 160
+        Me.txtEnFont.Width = 160
+        Me.btnFont.Text = "..."
+        Me.btnEnFont.Text = "..."
+        Me.pbLogo.Size = New Size(80, 80)
+        Me.pbLogo.BorderStyle = BorderStyle.FixedSingle
+        Me.btnSave.Text = "บันทึก"
+        form(Me.Panel15, Me.TableLayoutPanel10)
+        field(Me.TableLayoutPanel10, Me.Label45, "แบบอักษรภาษาไทย", row({Me.txtFontname, Me.btnFont}))
+        field(Me.TableLayoutPanel10, Me.Label46, "ขนาดอักษรภาษาไทย", Me.nFontsize)
+        field(Me.TableLayoutPanel10, Me.Label63, "แบบอักษรภาษาอังกฤษ", row({Me.txtEnFont, Me.btnEnFont}))
+        field(Me.TableLayoutPanel10, Me.Label64, "ขนาดอักษรภาษาอังกฤษ", Me.nEnSize)
+        field(Me.TableLayoutPanel10, Me.Label51, "ความกว้างกระดาษ (ซม.)", Me.nPageW)
+        field(Me.TableLayoutPanel10, Me.Label52, "ความสูงกระดาษ (ซม.)", Me.nPageH)
+        field(Me.TableLayoutPanel10, Me.Label53, "ความกว้างซองจดหมาย (ซม.)", Me.nEnvelopeW)
+        field(Me.TableLayoutPanel10, Me.Label57, "ความสูงซองจดหมาย (ซม.)", Me.nEnvelopeH)
+        field(Me.TableLayoutPanel10, Me.Label47, "ความกว้างโลโก้ (ซม.)", Me.nLogoWidth)
+        field(Me.TableLayoutPanel10, Me.Label48, "ความสูงโลโก้ (ซม.)", Me.nLogoHeight)
+        field(Me.TableLayoutPanel10, Me.Label49, "โลโก้", Me.pbLogo)
+        field(Me.TableLayoutPanel10, Nothing, "", row({Me.btnSave}))
+
+        ' Only the organisation dorlavex keeps this page (the constructor drops the others').
+        page(Me.tabSubDoc, Me.TabPage5, "รหัสเอกสาร")
+        form(Me.TabPage5, Me.TableLayoutPanel14)
+        Dim codes() As TextBox = {Me.D_CODE1, Me.D_CODE2, Me.D_CODE3, Me.D_CODE4, Me.D_CODE5, Me.D_CODE6, Me.D_CODE7, Me.D_CODE8, Me.D_CODE9, Me.D_CODE10, Me.D_CODE11, Me.D_CODE12, Me.D_CODE13, Me.D_CODE14}
+        Dim codeCaptions() As Label = {Me.Label71, Me.Label72, Me.Label73, Me.Label74, Me.Label75, Me.Label76, Me.Label77, Me.Label78, Me.Label79, Me.Label80, Me.Label81, Me.Label82, Me.Label83, Me.Label84}
+        For i As Integer = 0 To codes.Length - 1
+            codes(i).Width = 220
+            field(Me.TableLayoutPanel14, codeCaptions(i), "รหัส " & (i + 1).ToString, codes(i))
+        Next
+        Me.btnSaveSource.Text = "บันทึก"
+        field(Me.TableLayoutPanel14, Nothing, "", row({Me.btnSaveSource}))
+
+        page(Me.TCPOACQMain, Me.tpCashPolicy, "นโยบายการจัดซื้อ")
+        dock(Me.tpCashPolicy, Me.tabSubCash, DockStyle.Fill)
+        For Each t As TextBox In {Me.txtMaxAmount, Me.txtApprove, Me.txtOrder, Me.txtACQCashNormal, Me.txtACQCashMaxLimit, Me.txtDayPeriodA, Me.txtClaimPeriod, Me.txtSerialExtend, Me.txtWarningEDB}
+            t.Width = 160
+            t.TextAlign = HorizontalAlignment.Right
+        Next
+        page(Me.tabSubCash, Me.tbRepeat, "สั่งซื้อซ้ำ")
+        form(Me.tbRepeat, Me.TableLayoutPanel3)
+        Me.rbtApprove.Text = "อนุญาต"
+        Me.rbtNotApprove.Text = "ไม่อนุญาต"
+        field(Me.TableLayoutPanel3, Me.lblMaxRepeat, "สั่งซื้อรายการซ้ำ", row({Me.rbtApprove, Me.rbtNotApprove}))
+        field(Me.TableLayoutPanel3, Me.Label5, "จำนวนที่สั่งซื้อได้มากที่สุด", Me.txtMaxAmount)
+        Me.btnAddMaxRepeat.Text = "บันทึก"
+        Me.btnDeleteMaxRepeat.Text = "ลบ"
+        field(Me.TableLayoutPanel3, Me.lblMaxrepeat2, "", row({Me.btnAddMaxRepeat, Me.btnDeleteMaxRepeat}))
+        page(Me.tabSubCash, Me.tbOrder, "วงเงินสั่งซื้อ")
+        form(Me.tbOrder, Me.TableLayoutPanel5)
+        Me.rbtorderUse.Text = "ใช้"
+        Me.rbtOrderNouse.Text = "ไม่ใช้"
+        field(Me.TableLayoutPanel5, Me.Label13, "ควบคุมวงเงินสั่งซื้อ", row({Me.rbtorderUse, Me.rbtOrderNouse}))
+        field(Me.TableLayoutPanel5, Me.Label14, "วงเงินการขออนุมัติสั่งซื้อต่อครั้ง (บาท)", Me.txtApprove)
+        field(Me.TableLayoutPanel5, Me.Label16, "วงเงินการสั่งซื้อต่อครั้ง (บาท)", Me.txtOrder)
+        Me.btnSaveOrder.Text = "บันทึก"
+        Me.btnDelOrder.Text = "ลบ"
+        field(Me.TableLayoutPanel5, Me.Label17, "", row({Me.btnSaveOrder, Me.btnDelOrder}))
+        page(Me.tabSubCash, Me.tbCash, "เงินสดเร่งด่วน")
+        form(Me.tbCash, Me.TableLayoutPanel2)
+        Me.rbtUseCash.Text = "ใช้"
+        Me.rbtNouseCash.Text = "ไม่ใช้"
+        field(Me.TableLayoutPanel2, Me.Label10, "จัดซื้อกรณีเร่งด่วน (เบิกเงินสด)", row({Me.rbtUseCash, Me.rbtNouseCash}))
+        field(Me.TableLayoutPanel2, Me.Label11, "วงเงินการจัดซื้อกรณีเร่งด่วน (บาท)", Me.txtACQCashNormal)
+        field(Me.TableLayoutPanel2, Me.Label12, "วงเงินสูงสุดที่ยืมได้ต่อครั้ง (บาท)", Me.txtACQCashMaxLimit)
+        Me.btnSaveCashPolicy.Text = "บันทึก"
+        Me.btnDeleteCashPolicy.Text = "ลบ"
+        field(Me.TableLayoutPanel2, Me.lblACQPriorityName, "", row({Me.btnSaveCashPolicy, Me.btnDeleteCashPolicy}))
+        page(Me.tabSubCash, Me.tbCycle, "รอบการเสนอซื้อ")
+        Me.GroupBox8.Text = "รอบการเสนอซื้อ (แก้คำอธิบายของแต่ละรอบได้)"
+        dock(Me.tbCycle, Me.GroupBox8, DockStyle.Fill)
+        grid(Me.GroupBox8, Me.dtgvSugg)
+        Me.dtgvSugg.RowHeadersVisible = True
+        Me.btnSaveCycle.Text = "บันทึกรอบ"
+        Me.btnDelCycle.Text = "ลบรอบทั้งหมด"
+        dock(Me.GroupBox8, row({Me.btnSaveCycle, Me.btnDelCycle}), DockStyle.Bottom)
+        form(Me.tbCycle, Me.TableLayoutPanel6)
+        Me.DateTimeStartA.Format = DateTimePickerFormat.Custom
+        Me.DateTimeStartA.CustomFormat = "d MMM yyyy"
+        Me.DateTimeStartA.Width = 160
+        field(Me.TableLayoutPanel6, Me.Label24, "วันเริ่มรอบแรก", Me.DateTimeStartA)
+        field(Me.TableLayoutPanel6, Me.Label25, "จำนวนวันต่อรอบ", Me.txtDayPeriodA)
+        Me.btnSuggCycle.Text = "แบ่งรอบ"
+        Me.btnClearCycle.Text = "ล้าง"
+        field(Me.TableLayoutPanel6, Me.Label26, "", row({Me.btnSuggCycle, Me.btnClearCycle}))
+        page(Me.tabSubCash, Me.tbClaim, "ทวงถาม")
+        form(Me.tbClaim, Me.TableLayoutPanel7)
+        field(Me.TableLayoutPanel7, Me.Label35, "ทวงถามเมื่อเกินกำหนดส่งสินค้า (วัน)", Me.txtClaimPeriod)
+        Me.cmdAddClaimA.Text = "บันทึก"
+        Me.cmdDeClaimA.Text = "ลบ"
+        field(Me.TableLayoutPanel7, Me.Label37, "", row({Me.cmdAddClaimA, Me.cmdDeClaimA}))
+        page(Me.tabSubCash, Me.tbSugPos, "ตำแหน่งที่เสนอซื้อได้")
+        grid(Me.tbSugPos, Me.dgvSelectedSugPosition)
+        caption(Me.CheckBox6, "เลือกทั้งหมด")
+        dock(Me.tbSugPos, Me.CheckBox6, DockStyle.Top)
+        tools(Me.tbSugPos, Me.ToolStrip5, {Me.ToolStripButton4, Me.ToolStripSeparator2, Me.ToolStripButton6}, {"เพิ่มตำแหน่ง", "", "ลบตำแหน่งที่เลือก"})
+        page(Me.tabSubCash, Me.TabPage6, "สาเหตุที่ไม่สั่งซื้อ")
+        grid(Me.TabPage6, Me.dgvCause)
+        tools(Me.TabPage6, Me.ToolStrip2, {Me.tsbAddCause}, {"เพิ่มสาเหตุ"})
+
+        page(Me.TCPOACQMain, Me.tbStatus, "สถานะที่แจ้งทางอีเมล")
+        caption(Me.CheckBox3, "สถานะที่ไม่แจ้งทางอีเมล (เลือกทั้งหมด)")
+        caption(Me.CheckBox4, "สถานะที่แจ้งทางอีเมล (เลือกทั้งหมด)")
+        Me.btnSelectStatus.Text = "แจ้งทางอีเมล ▼"
+        Me.btnUnSelectStatus.Text = "▲ ไม่แจ้ง"
+        twoLists(Me.tbStatus, Me.SplitContainer3, Me.CheckBox3, Me.dgvUnselectStatus, row({Me.btnSelectStatus, Me.btnUnSelectStatus}), Me.CheckBox4, Me.dgvSelectedStatus)
+
+        page(Me.TCPOACQMain, Me.tbCurrency, "สกุลเงิน")
+        grid(Me.tbCurrency, Me.dgvCurrency)
+
+        ' The constructor drops this page unless the parameter UseAcqSerial is on.
+        page(Me.TCPOACQMain, Me.tbSerial, "วารสาร")
+        dock(Me.tbSerial, Me.TabControl1, DockStyle.Fill)
+        page(Me.TabControl1, Me.TabPage3, "แจ้งเตือนการต่ออายุ")
+        form(Me.TabPage3, Me.TableLayoutPanel13)
+        field(Me.TableLayoutPanel13, Me.Label68, "แจ้งเตือนการพิจารณาต่ออายุล่วงหน้า (วัน)", Me.txtSerialExtend)
+        Me.btnSaveExtend.Text = "บันทึก"
+        Me.btnDelExted.Text = "ลบ"
+        field(Me.TableLayoutPanel13, Me.Label69, "", row({Me.btnSaveExtend, Me.btnDelExted}))
+
+        ' The constructor drops this page unless the parameter UseEDatabase is on.
+        page(Me.TCPOACQMain, Me.tbEDB, "ฐานข้อมูลออนไลน์")
+        dock(Me.tbEDB, Me.TabControl2, DockStyle.Fill)
+        page(Me.TabControl2, Me.TabPage7, "ตำแหน่งที่เสนอซื้อฐานข้อมูลได้")
+        grid(Me.TabPage7, Me.dgvESuggest)
+        tools(Me.TabPage7, Me.ToolStrip6, {Me.tsbAddESuggest}, {"เพิ่มตำแหน่ง"})
+        page(Me.TabControl2, Me.TabPage8, "แจ้งเตือนการหมดอายุ")
+        form(Me.TabPage8, Me.TableLayoutPanel15)
+        field(Me.TableLayoutPanel15, Me.Label88, "แจ้งเตือนล่วงหน้าก่อนวันหมดอายุ (วัน)", Me.txtWarningEDB)
+        Me.Button8.Text = "บันทึก"
+        Me.Button6.Text = "ลบ"
+        field(Me.TableLayoutPanel15, Me.Label89, "", row({Me.Button8, Me.Button6}))
         Me.imgLst.ImageSize = New Size(16, 16)
         For i As Integer = 0 To 5 : Me.imgLst.Images.Add(New Bitmap(16, 16)) : Next
-        Me.Label91.Text = "Label 91"
-        Me.Label91.AutoSize = True
-        place(Me.TabPage8, Me.Label91, False)
-        Me.ToolStripButton9.Text = "Tool Strip Button 9"
-        Me.ToolStripButton9.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
-        Me.ToolStrip6.Items.Add(Me.ToolStripButton9)
         ' Grid columns, in the index order the handlers read (check box, running number, edit and
         ' delete icons, data); a column that binds a query field names it.
         Me.checkUnSelectMattype.HeaderText = ""
@@ -1740,10 +1323,12 @@ Partial Class FrmPOAcqMain
         Me.DataGridViewTextBoxColumn3.HeaderText = "ลำดับ"
         Me.dgvPriority.Columns.Add(Me.DataGridViewTextBoxColumn3)
         Me.edit.Image = My.Resources.GridEdit16
+        Me.edit.HeaderText = ""
         Me.edit.Width = 30
         Me.edit.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
         Me.dgvPriority.Columns.Add(Me.edit)
         Me.Del.Image = My.Resources.GridDelete16
+        Me.Del.HeaderText = ""
         Me.Del.Width = 30
         Me.Del.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
         Me.dgvPriority.Columns.Add(Me.Del)
@@ -1769,11 +1354,13 @@ Partial Class FrmPOAcqMain
         c_dgvAcqPosition_1.HeaderText = "ลำดับ"
         Me.dgvAcqPosition.Columns.Add(c_dgvAcqPosition_1)
         Me.DataGridViewImageColumn2.Image = My.Resources.GridEdit16
+        Me.DataGridViewImageColumn2.HeaderText = ""
         Me.DataGridViewImageColumn2.Width = 30
         Me.DataGridViewImageColumn2.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
         Me.dgvAcqPosition.Columns.Add(Me.DataGridViewImageColumn2)
         Dim c_dgvAcqPosition_3 As New System.Windows.Forms.DataGridViewImageColumn With {.Name = "dgvAcqPositionCol3"}
         c_dgvAcqPosition_3.Image = My.Resources.GridDelete16
+        c_dgvAcqPosition_3.HeaderText = ""
         c_dgvAcqPosition_3.Width = 30
         c_dgvAcqPosition_3.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
         Me.dgvAcqPosition.Columns.Add(c_dgvAcqPosition_3)
@@ -1830,6 +1417,7 @@ Partial Class FrmPOAcqMain
         Me.Colcycid.Visible = False
         Me.dtgvSugg.Columns.Add(Me.Colcycid)
         Me.Colcycleedit.Image = My.Resources.GridEdit16
+        Me.Colcycleedit.HeaderText = ""
         Me.Colcycleedit.Width = 30
         Me.Colcycleedit.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
         Me.dtgvSugg.Columns.Add(Me.Colcycleedit)
@@ -1868,6 +1456,7 @@ Partial Class FrmPOAcqMain
         Me.DataGridViewTextBoxColumn13.HeaderText = "ลำดับ"
         Me.dgvESuggest.Columns.Add(Me.DataGridViewTextBoxColumn13)
         Me.DataGridViewImageColumn5.Image = My.Resources.GridDelete16
+        Me.DataGridViewImageColumn5.HeaderText = ""
         Me.DataGridViewImageColumn5.Width = 30
         Me.DataGridViewImageColumn5.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
         Me.dgvESuggest.Columns.Add(Me.DataGridViewImageColumn5)
@@ -1898,10 +1487,12 @@ Partial Class FrmPOAcqMain
         Me.DataGridViewTextBoxColumn24.HeaderText = "สถานะ"
         Me.dgvExaimeTeam.Columns.Add(Me.DataGridViewTextBoxColumn24)
         Me.DataGridViewImageColumn12.Image = My.Resources.GridEdit16
+        Me.DataGridViewImageColumn12.HeaderText = ""
         Me.DataGridViewImageColumn12.Width = 30
         Me.DataGridViewImageColumn12.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
         Me.dgvExaimeTeam.Columns.Add(Me.DataGridViewImageColumn12)
         Me.DataGridViewImageColumn13.Image = My.Resources.GridDelete16
+        Me.DataGridViewImageColumn13.HeaderText = ""
         Me.DataGridViewImageColumn13.Width = 30
         Me.DataGridViewImageColumn13.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
         Me.dgvExaimeTeam.Columns.Add(Me.DataGridViewImageColumn13)
@@ -1927,6 +1518,7 @@ Partial Class FrmPOAcqMain
         Me.Coldoctype.Visible = False
         Me.dgvDocList.Columns.Add(Me.Coldoctype)
         Me.DataGridViewImageColumn3.Image = My.Resources.GridEdit16
+        Me.DataGridViewImageColumn3.HeaderText = ""
         Me.DataGridViewImageColumn3.Width = 30
         Me.DataGridViewImageColumn3.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
         Me.dgvDocList.Columns.Add(Me.DataGridViewImageColumn3)
@@ -1951,6 +1543,7 @@ Partial Class FrmPOAcqMain
         Me.Column2.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
         Me.dgvCause.Columns.Add(Me.Column2)
         Me.DataGridViewImageColumn4.Image = My.Resources.GridDelete16
+        Me.DataGridViewImageColumn4.HeaderText = ""
         Me.DataGridViewImageColumn4.Width = 30
         Me.DataGridViewImageColumn4.AutoSizeMode = DataGridViewAutoSizeColumnMode.None
         Me.dgvCause.Columns.Add(Me.DataGridViewImageColumn4)
@@ -1970,10 +1563,13 @@ Partial Class FrmPOAcqMain
         c_dgvCurrency_4.HeaderText = "ปรับปรุงล่าสุด"
         Me.dgvCurrency.Columns.Add(c_dgvCurrency_4)
         Dim c_dgvCurrency_5 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "dgvCurrencyCol5"}
+        c_dgvCurrency_5.Visible = False
         Me.dgvCurrency.Columns.Add(c_dgvCurrency_5)
         Dim c_dgvCurrency_6 As New System.Windows.Forms.DataGridViewTextBoxColumn With {.Name = "dgvCurrencyCol6"}
+        c_dgvCurrency_6.Visible = False
         Me.dgvCurrency.Columns.Add(c_dgvCurrency_6)
         pnlBackground.Controls.Add(Me.TCPOACQMain)
         Me.ClientSize = New Size(1100, 700)
+        Me.Text = "นโยบายงานจัดซื้อ"
     End Sub
 End Class

@@ -355,7 +355,7 @@ Partial Public Class FrmPOAcqMain
                 Me.cmbDocLocation.DataSource = dt
                 Me.cmbDocLocation.DisplayMember = dt.Columns("LOCATIONINITIAL").ToString
                 Me.cmbDocLocation.ValueMember = dt.Columns("LOCATIONID").ToString
-                Me.cmbDocLocation.SelectedValue = LibConfig.LocationID
+                Me.cmbDocLocation.SelectedValue = CDec(LibConfig.LocationID)
 
             End If
         Catch ex As Exception
@@ -471,8 +471,12 @@ Partial Public Class FrmPOAcqMain
                             End If
 
                             ' The row number is the position in the result. The hidden columns
-                            ' carry docid and doctype for the click handlers.
-                            Me.dgvDocList.Rows.Add(CStr(False), (i + 1).ToString, .Rows(i)("docname").ToString, .Rows(i)("typename").ToString, .Rows(i)("docid").ToString, .Rows(i)("doctype").ToString)
+                            ' carry docid and doctype for the click handlers. The row is filled
+                            ' before it is added (Mono's Rows.Add(values) adds it first, and the
+                            ' first row's SelectionChanged then read no DOCID).
+                            Dim docRow As New DataGridViewRow
+                            docRow.CreateCells(Me.dgvDocList, CStr(False), (i + 1).ToString, .Rows(i)("docname").ToString, .Rows(i)("typename").ToString, .Rows(i)("docid").ToString, .Rows(i)("doctype").ToString)
+                            Me.dgvDocList.Rows.Add(docRow)
                         Next
                     End With
                 Else

@@ -404,4 +404,17 @@ Partial Public Class PolicyJobTests
         Assert.Equal(Scalar("select prioid from lib_acqprio order by weight fetch first 1 rows only"), CStr(priority.Rows(0).Cells("PRIOID").Value))
         form.Close()
     End Sub
+
+    <Fact>
+    Public Sub M17_TheTemplateTabListsTheBranchsThaiDocuments()
+        Dim form = Open("mnuPOAcq")
+        Dim tabs = Session.Find(Of TabControl)(form, "TCPOACQMain")
+        Assert.Empty(Session.Answering("OK", Sub() tabs.SelectedTab = Session.Find(Of TabPage)(form, "tpTemplate")))
+        Dim documents = Session.Find(Of DataGridView)(form, "dgvDocList").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("DOCID").Value))
+        Dim seeded = db.GetRows("select docid from lib_acqdocumenttemplate where locationid=:l and language='tha' and doctype=1 order by docid",
+                                {New SQLParam(":l", Library.LibConfig.LocationID)}).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)
+        Assert.NotEmpty(seeded)
+        Assert.Equal(seeded, documents)
+        form.Close()
+    End Sub
 End Class
