@@ -112,7 +112,8 @@ insert into lib_acqrectype (acqrectypeid, rectypenamethai, rectypenameeng, descr
 
 -- Receipt: the default examination team (admin chairs it); claims after 30 days.
 insert into lib_acqexaminteam (excteamid, excteamdesc, defaultflag, useflag) values (1, 'คณะกรรมการตรวจรับพัสดุ', 1, 1);
-insert into lib_acqinteam (excteamid, officerid, position) values (1, 1, 'ประธานกรรมการ');
+insert into lib_acqposition (positionid, positionnamethai, positionnameeng) values (1, 'ประธานกรรมการ', 'Chairman');
+insert into lib_acqinteam (excteamid, officerid, position) values (1, 1, '1');
 insert into lib_acqclaimpolicy (claimid, claimperiod, claimtype) values (1, 30, 'book'), (2, 60, 'journal'), (3, 30, 'extend');
 insert into lib_acqcashpolicy (cashid, maxlimit, normallimit, useflag) values (1, 50000, 10000, 1);
 insert into lib_acqorderpolicy (ordpoid, maxapvlimit, maxordlimit, useflag) values (1, '500000', '100000', 1);
