@@ -62,7 +62,7 @@ Public Class FrmPOAcqAddPosSugg
                 cmbPosition.DataSource = dt
                 cmbPosition.DisplayMember = dt.Columns("positionname").ToString
                 cmbPosition.ValueMember = dt.Columns("PTTYPEID").ToString
-                cmbPosition.SelectedValue = "9999"
+                cmbPosition.SelectedValue = CDec(9999)
             Else
                 dr = dt.NewRow
                 dr("PTTYPEID") = "9999"
@@ -71,7 +71,7 @@ Public Class FrmPOAcqAddPosSugg
                 cmbPosition.DataSource = dt
                 cmbPosition.DisplayMember = dt.Columns("positionname").ToString
                 cmbPosition.ValueMember = dt.Columns("PTTYPEID").ToString
-                cmbPosition.SelectedValue = "9999"
+                cmbPosition.SelectedValue = CDec(9999)
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formId, 1, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

@@ -417,4 +417,12 @@ Partial Public Class PolicyJobTests
         Assert.Equal(seeded, documents)
         form.Close()
     End Sub
+
+    <Fact>
+    Public Sub M17_ASuggestingPositionIsAskedForBeforeItIsSaved()
+        Dim dialog As New PolicyManagement.FrmPOAcqAddPosSugg(0)
+        dialog.Show()
+        Assert.Equal({"กรุณาเลือกข้อมูล"}, Session.Answering("OK", Sub() Session.Find(Of Button)(dialog, "btnSave").PerformClick()))
+        dialog.Close()
+    End Sub
 End Class
