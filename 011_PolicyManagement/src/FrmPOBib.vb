@@ -110,9 +110,11 @@ Public Class FrmPOBib
         ' Refills the shared tag cache for the current page only.
         dsCat.Tag.Rows.Clear()
         For Each dr As DataRow In dt.Rows
-            dgvTag.Rows.Add(False, dr("tagid").ToString, "", "", Nothing, Nothing)
-
-            Dim dgvr As DataGridViewRow = dgvTag.Rows(dgvTag.Rows.Count - 1)
+            ' The row has its tag before it is added: Mono's Rows.Add(values) adds the row first,
+            ' and SelectionChanged then read the new current row's empty tag.
+            Dim dgvr As New DataGridViewRow
+            dgvr.CreateCells(dgvTag, False, dr("tagid").ToString, "", "", Nothing, Nothing)
+            dgvTag.Rows.Add(dgvr)
             dgvr.Cells("ColTDesc").Value = dr("tagname").ToString
             dgvr.Cells("ColTRepeat").Value = If(dr("repeatable").ToString = "1", "Y", "N")
             dgvr.Cells(ColMerge.Name).Value = If(dr("canmerge").ToString = "1", "Y", "N")

@@ -59,6 +59,16 @@ Partial Public Class PolicyJobTests
     End Sub
 
     <Fact>
+    Public Sub M22_TheTagListReloadsOnItsFirstTagsSubfields()
+        Dim form = Open("mnuPOBib")
+        Session.Raise(form, "tsbClear_Click", Nothing, EventArgs.Empty)
+        Dim first = CStr(Session.Find(Of DataGridView)(form, "dgvTag").CurrentRow.Cells("ColTID").Value)
+        Assert.Equal(Scalar("select count(*) from lib_bibsubfield where tagid=:t", New SQLParam(":t", first)),
+                     Session.Find(Of DataGridView)(form, "dgvSubfield").Rows.Count.ToString)
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub M23_AZ3950ServerNeedsADigitPortAndKeepsItsElementSet()
         Dim name As String = "Z " & Guid.NewGuid.ToString("N").Substring(0, 6)
         Dim server As New PolicyManagement.FrmZ39Server
