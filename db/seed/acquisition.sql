@@ -90,7 +90,7 @@ insert into lib_acqbudget (budgetid, year, code, status, amount, balance, startd
 insert into lib_acqunit (unitid, unitcode, unitnamethai, unitnameeng, parentunit, unitlevel) values (1, 'LIB', 'ห้องสมุดกลาง', 'Central Library', 0, 1), (2, 'SCI', 'คณะวิทยาศาสตร์', 'Faculty of Science', 1, 2);
 insert into lib_acqunitpolicy (upid, budgetid, unitid, amount, balance, balancetemp, officerid, userid, status, parentup, rootparent, lendflag, transferflag) values
  (1, 1, 1, 400000, 400000, 400000, 1, 1, 1, 0, 1, 0, 0),
- (2, 1, 2, 100000, 100000, 100000, 1, 1, 1, 1, 1, 0, 0);
+ (2, 1, 2, 100000, 100000, 100000, 1, 1, 1, 1, 1, 1, 1);
 insert into lib_acqapprover (budgetid, userid) values (1, 1);
 insert into lib_acqbudgetsource (bgsourceid, bgsourcename, bgsourcenameeng, useflag) values (1, 'งบประมาณแผ่นดิน', 'Government budget', '1'), (2, 'เงินรายได้', 'Own income', '1');
 insert into lib_acqbudgetsourcelink (bgsourceid, upid) values (1, 1), (2, 2);
