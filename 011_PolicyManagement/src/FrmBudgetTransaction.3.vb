@@ -445,8 +445,11 @@ Partial Public Class FrmBudgetTransaction
                     ' Values must follow dgvLend's column order: checkbox, 1-based row number, the
                     ' first six characters of the document number, date, amounts, paystatus, type
                     ' id and the full document number. A document number shorter than six
-                    ' characters throws here, outside the Try.
-                    dgvLend.Rows.Add(CStr(False),
+                    ' characters throws here, outside the Try. The row is filled before it is
+                    ' added (Mono's Rows.Add(values) adds it first, and SelectionChanged then
+                    ' failed on its empty cells).
+                    Dim lendRow As New DataGridViewRow
+                    lendRow.CreateCells(dgvLend, CStr(False),
                                       (i + 1).ToString,
                                        .Rows(i)("ACQTSTDOCNO").ToString.Substring(0, 6),
                                        .Rows(i)("ACQTSTDATE").ToString,
@@ -460,6 +463,7 @@ Partial Public Class FrmBudgetTransaction
                                                               .Rows(i)("TSTYPEID").ToString,
                                                               .Rows(i)("ACQTSTDOCNO").ToString
                                       )
+                    dgvLend.Rows.Add(lendRow)
 
                 Next
             End With

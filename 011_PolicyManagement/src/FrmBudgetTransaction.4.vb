@@ -71,8 +71,11 @@ Partial Public Class FrmBudgetTransaction
                     ' dgvBudget. ACQTSTDOCNO must be at least six characters and the amount
                     ' columns must hold numbers. Otherwise Substring or CDbl throws, and this loop
                     ' is outside the Try. Amounts show two decimals with separators, e.g.
-                    ' 1234567.5 becomes "1,234,567.50".
-                    dgvBudget.Rows.Add(CStr(False), _
+                    ' 1234567.5 becomes "1,234,567.50". The row is filled before it is added
+                    ' (Mono's Rows.Add(values) adds it first, and SelectionChanged then read no
+                    ' document number for the row to print).
+                    Dim transferRow As New DataGridViewRow
+                    transferRow.CreateCells(dgvBudget, CStr(False), _
                     (r + 1).ToString, _
                 .Rows(r).Item("ACQTSTDOCNO").ToString().Substring(0, 6), _
                .Rows(r).Item("ACQTSTDATE").ToString, _
@@ -84,6 +87,7 @@ Partial Public Class FrmBudgetTransaction
            CDbl(.Rows(r).Item("tempbalance").ToString).ToString("#,##0.00"), _
           .Rows(r).Item("ACQTSTDOCNO").ToString _
            )
+                    dgvBudget.Rows.Add(transferRow)
                 Next
             End With
         Else

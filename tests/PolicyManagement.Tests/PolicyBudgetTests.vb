@@ -80,6 +80,15 @@ Partial Public Class PolicyJobTests
         Assert.Equal("2", Scalar("select count(*) from lib_acqtransaction where acqtstdocno=:d", New SQLParam(":d", document)))
         Assert.Equal("approved", New Net.WebClient().DownloadString("http://127.0.0.1/acquisition/approve/transfer/" & document))
         Assert.Contains(Session.Find(Of DataGridView)(form, "dgvBudget").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ColDOC").Value) = document.Substring(0, 6))
+        ' The list's current transfer prints from the list as well (M28).
+        printed = ""
+        answers.Start()
+        Try
+            Item(form, "tsbPrint").PerformClick()
+        Finally
+            answers.Stop()
+        End Try
+        Assert.Equal("21cm|1", printed)
         form.Close()
     End Sub
 End Class
