@@ -77,7 +77,7 @@ Public Class FrmAddBudget
                 Me.cmbLocation.ValueMember = dt.Columns("LOCATIONID").ToString
                 ' Default location; GetParentBudgetDetail replaces it with the parent's
                 ' ROOTPARENT.
-                Me.cmbLocation.SelectedValue = LibConfig.LocationID
+                Me.cmbLocation.SelectedValue = CDec(LibConfig.LocationID)
 
 
 

@@ -66,7 +66,7 @@ Public Class FrmAddBudgetMain
                 cmbLocation.ValueMember = myTable.Columns("LOCATIONID").ToString
                 ' The configured location is preselected. If the query returns no rows, the list
                 ' stays empty.
-                cmbLocation.SelectedValue = BelsaVik.Library.LibConfig.LocationID
+                cmbLocation.SelectedValue = CDec(BelsaVik.Library.LibConfig.LocationID)
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", FormID, 1, 1) + vbCrLf + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)

@@ -118,6 +118,9 @@ Public Class UCLocationResponse
     End Sub
 
     Private Sub dgvLocation_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvLocation.SelectionChanged
+        ' Mono raises SelectionChanged while it rebinds the grid, before there is a current row,
+        ' and while it disposes the screen, whose grids have lost their columns.
+        If dgvLocation.CurrentRow Is Nothing OrElse Disposing Then Exit Sub
         lblLocation.Text = dgvLocation.CurrentRow.Cells("Collocname").Value.ToString
         _locationid = dgvLocation.CurrentRow.Cells("Collocationid").Value.ToString
         Load_LocResp()

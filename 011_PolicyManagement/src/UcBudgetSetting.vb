@@ -30,7 +30,7 @@ Public Class UcBudgetSetting
                 cmblocation.ValueMember = dtLocation.Columns("LOCATIONID").ToString
                 ' This preselects the configured location, so the colours that load first belong
                 ' to it.
-                cmblocation.SelectedValue = LibConfig.LocationID
+                cmblocation.SelectedValue = CDec(LibConfig.LocationID)
             End If
 
         Catch ex As Exception

@@ -12,6 +12,17 @@ Partial Public Class PolicyJobTests
     End Function
 
     <Fact>
+    Public Sub M18_TheBudgetSettingAndResponsibilityTabsOpenOnTheBranch()
+        Dim form = Open("mnuPOAcqBudget")
+        Dim tabs = Session.Find(Of TabControl)(form, "tabBudget")
+        For Each page In {"tbSetting", "tbLocResp"}
+            Assert.Empty(Session.Answering("OK", Sub() tabs.SelectedTab = Session.Find(Of TabPage)(form, page)))
+        Next
+        Assert.Equal(CDec(Library.LibConfig.LocationID), Session.Find(Of ComboBox)(form, "cmblocation").SelectedValue)
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub M19_ABudgetIsTransferredOnceTransferIsAllowedAndAFileAttached()
         db.Execute("update lib_acqunitpolicy set transferflag=1 where upid=2")
         Dim before = Val(Scalar("select balance from lib_acqunitpolicy where upid=2")) - Val(Scalar("select balancetemp from lib_acqunitpolicy where upid=1"))
