@@ -705,5 +705,6 @@ Partial Class FrmBudgetTransaction
         pnlBackground.Controls.Add(Me.Panel3)
         pnlBackground.Controls.Add(pnlLeft)
         Me.ClientSize = New Size(1100, 700)
+        Me.Text = "ยืมและโอนงบประมาณ"
     End Sub
 End Class
