@@ -7,7 +7,7 @@ insert ignore into lib_parameter (`key`, value) values ('UseEDatabase', 'TRUE');
 insert ignore into lib_parameter (`key`, value) values ('BRAPVFLAG', '1');
 insert ignore into lib_parameter (`key`, value) values ('BookShelf', 'http://127.0.0.1/bookshelf');
 insert ignore into lib_parameter (`key`, value) values ('SMTP', '127.0.0.1');
-insert ignore into lib_parameter (`key`, value) values ('SendmailAuth', '25;False;library@elverix.local;;False;');
+insert ignore into lib_parameter (`key`, value) values ('SendmailAuth', '25;False;library@elverix.ac.th;;False;');
 insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (11, 'Member Card', null, 1, 0);
 insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (27, 'Self Check', null, 1, 0);
 insert into lib_systemcontrol (sysid, systemname, executepath, useflag, menuorder) values (29, 'Resource Delivery', null, 1, 0);
@@ -34,3 +34,11 @@ insert into lib_acqdocumentsetting (locationid, pagewidth, pageheight, marginlef
 select locationid, 21, 29.7, 2, 1.5, 1.5, 1.5, 22, 11, 'Tahoma', 12, 'Tahoma', 12, 2, 2, 1, 0, 0,
     16, 0, 1, 0, 1, 0, 0, 0, 12, 1, 0, 0, 0, 1, 0, 0, '12', '0', '0', '1', '0', '1', '0', '0'
 from (select 1 as locationid from dual union all select 2 from dual) l;
+-- The blocks a loan checks (Circulation's CirPatron.eBlockType numbers them), which the loan
+-- policy's block tab (M07) names and lib_checkblock rules refer to.
+insert into lib_blockcode (blockid, blockdesth) values (1, 'ค่าปรับต่อรายการเกินกำหนด'), (2, 'ค้างส่งเกินกำหนด'), (3, 'ค่าปรับรวมเกินกำหนด'),
+  (4, 'มีทรัพยากรสูญหาย'), (5, 'สมาชิกหมดอายุ'), (6, 'ค่าปรับค้างชำระเกินกำหนด');
+-- The staff's lines of work (M05): the seeded positions (patron.sql) are in line 1, and a new
+-- position is added to a line.
+insert into lib_ptline (lineid, linenamethai, linenameeng, linestatus) values (1, 'สายวิชาการ', 'Academic', 1), (2, 'สายสนับสนุน', 'Support', 1);
+select setval(lib_ptline_seq, 2);

@@ -12,6 +12,17 @@ Partial Public Class PolicyJobTests
     End Function
 
     <Fact>
+    Public Sub M18_TheBudgetSettingAndResponsibilityTabsOpenOnTheBranch()
+        Dim form = Open("mnuPOAcqBudget")
+        Dim tabs = Session.Find(Of TabControl)(form, "tabBudget")
+        For Each page In {"tbSetting", "tbLocResp"}
+            Assert.Empty(Session.Answering("OK", Sub() tabs.SelectedTab = Session.Find(Of TabPage)(form, page)))
+        Next
+        Assert.Equal(CDec(Library.LibConfig.LocationID), Session.Find(Of ComboBox)(form, "cmblocation").SelectedValue)
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub M19_ABudgetIsTransferredOnceTransferIsAllowedAndAFileAttached()
         db.Execute("update lib_acqunitpolicy set transferflag=1 where upid=2")
         Dim before = Val(Scalar("select balance from lib_acqunitpolicy where upid=2")) - Val(Scalar("select balancetemp from lib_acqunitpolicy where upid=1"))
@@ -80,6 +91,15 @@ Partial Public Class PolicyJobTests
         Assert.Equal("2", Scalar("select count(*) from lib_acqtransaction where acqtstdocno=:d", New SQLParam(":d", document)))
         Assert.Equal("approved", New Net.WebClient().DownloadString("http://127.0.0.1/acquisition/approve/transfer/" & document))
         Assert.Contains(Session.Find(Of DataGridView)(form, "dgvBudget").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ColDOC").Value) = document.Substring(0, 6))
+        ' The list's current transfer prints from the list as well (M28).
+        printed = ""
+        answers.Start()
+        Try
+            Item(form, "tsbPrint").PerformClick()
+        Finally
+            answers.Stop()
+        End Try
+        Assert.Equal("21cm|1", printed)
         form.Close()
     End Sub
 End Class

@@ -115,6 +115,25 @@ Partial Public Class PolicyJobTests
     End Sub
 
     <Fact>
+    Public Sub M04_TheHolidayTabOpensOnAllBranches()
+        Dim form = Open("mnuPOLocation")
+        Dim tabs = Session.Find(Of TabControl)(form, "TCLocation")
+        Assert.Empty(Session.Answering("OK", Sub() tabs.SelectedTab = Session.Find(Of TabPage)(form, "tpHoliday")))
+        Assert.Equal(0D, Session.Find(Of ComboBox)(form, "cboLocation").SelectedValue)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M04_AnOpeningHourShowsTheTimeItSaves()
+        Dim hours As New PolicyManagement.FrmOpeninghour(1)
+        hours.Show()
+        Dim open = Session.Find(Of DateTimePicker)(hours, "dtptimeopen")
+        open.Value = Today.AddHours(8.5)
+        Assert.Equal("08:30", open.Text)
+        hours.Close()
+    End Sub
+
+    <Fact>
     Public Sub M05_APatronTypeNeedsItsThaiNameAndIsThenSaved()
         Dim name As String = "Type " & Guid.NewGuid.ToString("N").Substring(0, 6)
         Dim type As New PolicyManagement.FrmPatrontype("", 1)
@@ -128,6 +147,21 @@ Partial Public Class PolicyJobTests
         Assert.Equal(DialogResult.OK, type.DialogResult)
         Assert.Equal("1", Scalar("select pttypestatus from lib_pttype where pttypenamethai=:n", New SQLParam(":n", name)))
         type.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M05_APositionIsAddedToALine()
+        Dim name As String = "Position " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim position As New PolicyManagement.FrmPosition("", 1)
+        position.Show()
+        Session.Find(Of TextBox)(position, "txtPositionTH").Text = name
+        Dim line = Session.Find(Of ComboBox)(position, "cboPositionLine")
+        Assert.NotEmpty(line.Items)
+        line.SelectedIndex = line.Items.Count - 1
+        Session.Find(Of ComboBox)(position, "cboPostionStatus").SelectedIndex = 1
+        Session.Find(Of Button)(position, "btnPositionSve").PerformClick()
+        Assert.Equal(CStr(line.SelectedValue), Scalar("select lineid from lib_ptposition where positionnamethai=:n", New SQLParam(":n", name)))
+        position.Close()
     End Sub
 
     <Fact>
@@ -147,13 +181,27 @@ Partial Public Class PolicyJobTests
         Session.Answering("Yes", Sub() Session.Find(Of Button)(rule, "btnSave").PerformClick())
         Assert.Equal(DialogResult.OK, rule.DialogResult)
         Dim keys = {New SQLParam(":l", ids(0)), New SQLParam(":p", ids(1)), New SQLParam(":i", ids(2))}
-        Assert.Equal("14", Scalar("select cirperiod from lib_ptpolicy where locationid=:l and pttypeid=:p and itemclassid=:i", keys))
+        Assert.Equal("14|-", Scalar("select cirperiod||'|'||defaultduedate from lib_ptpolicy where locationid=:l and pttypeid=:p and itemclassid=:i", keys))
         rule.Close()
         Dim form = Open("mnuPOCir")
         Session.Find(Of TabControl)(form, "tbCirculation").SelectedTab = Session.Find(Of TabPage)(form, "tpCirculationPolicy")
         Application.DoEvents()
         Dim page = Controls(form).OfType(Of PolicyManagement.UcPOCirPolicy).Single
         Assert.Contains(Session.Find(Of DataGridView)(page, "dgvRule").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("colcirperiod").Value).StartsWith("14"))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M07_TheFineTypeBlockAndSelfCheckTabsList()
+        Dim form = Open("mnuPOCir")
+        Dim tabs = Session.Find(Of TabControl)(form, "tbCirculation")
+        Assert.Empty(Session.Answering("OK", Sub() tabs.SelectedTab = Session.Find(Of TabPage)(form, "tpFinePolicy")))
+        Assert.NotEmpty(Session.Find(Of DataGridView)(form, "dgvItemclass").Rows)
+        tabs.SelectedTab = Session.Find(Of TabPage)(form, "tpblockpolicy")
+        Assert.Equal(Scalar("select count(*) from lib_checkblock"), Session.Find(Of DataGridView)(form, "dgvRule").Rows.Count.ToString)
+        tabs.SelectedTab = Session.Find(Of TabPage)(form, "tpSelfcir")
+        Dim listed = Session.Find(Of DataGridView)(form, "dgvPttype").Rows.Count + Session.Find(Of DataGridView)(form, "dgvSelectedPttype").Rows.Count
+        Assert.Equal(Scalar("select count(*) from lib_pttype where pttypestatus=1 and pttypeid<>0"), listed.ToString)
         form.Close()
     End Sub
 
@@ -272,11 +320,27 @@ Partial Public Class PolicyJobTests
         Dim id = list.Items(0).SubItems(1).Text
         form.Close()
         Dim invoice As New PolicyManagement.FrmInvoice(BelsaVik.OpenMode.EditMode, id)
-        Session.Answering("OK", Sub() invoice.Show())
+        Assert.Empty(Session.Answering("OK", Sub() invoice.Show()))
         Session.Find(Of TextBox)(invoice, "txtSlipWidth").Text = "8"
         Session.Answering("OK", Sub() Session.Find(Of Button)(invoice, "btnSavePaperSize").PerformClick())
         Assert.Equal(302, CInt(Val(Scalar("select papersize from lib_cirinvdtemplate where cirinvdtempid=:id", New SQLParam(":id", id)))))
         invoice.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M11_ACopiedReceiptTemplateGetsItsOwnFields()
+        Dim source = Scalar("select min(cirinvdtempid) from lib_cirinvdtemplate")
+        Dim before = Scalar("select max(cirinvdtempid) from lib_cirinvdtemplate")
+        Dim copy As New PolicyManagement.FrmInvoice(BelsaVik.OpenMode.NewMode, source)
+        copy.Show()
+        Assert.Empty(Session.Answering("OK", Sub() Item(copy, "tsbSave").PerformClick()))
+        copy.Close()
+        Dim id = Scalar("select max(cirinvdtempid) from lib_cirinvdtemplate where cirinvdtempid<>:b and cirfintypeid=(select cirfintypeid from lib_cirinvdtemplate where cirinvdtempid=:s)", New SQLParam(":b", before), New SQLParam(":s", source))
+        Assert.NotEqual("", id)
+        Assert.Equal(Scalar("select count(*) from lib_cirinvdtempdata where cirinvdtempid=:s", New SQLParam(":s", source)), Scalar("select count(*) from lib_cirinvdtempdata where cirinvdtempid=:c", New SQLParam(":c", id)))
+        Dim form = Open("mnuPOCirReciept")
+        Assert.Contains(Session.Find(Of ListView)(form, "lsvtemplate").Items.Cast(Of ListViewItem), Function(i) i.SubItems(1).Text = id)
+        form.Close()
     End Sub
 
     <Fact>
@@ -289,6 +353,21 @@ Partial Public Class PolicyJobTests
         Session.Find(Of TextBox)(form, "txtBPertime").Text = "15"
         Session.Answering("OK", Sub() Session.Find(Of Button)(form, "btnSaveDDFee").PerformClick())
         Assert.Equal("2:15", Scalar("select listagg(ddcosttypeid||':'||ddcosttyperate, ',') within group (order by ddcosttypeid) from lib_ddcosttype where ddcosttypeactive=1"))
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M12_ANewDeliveryPointIsListed()
+        Dim name As String = "DD point " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim point As New PolicyManagement.FrmAddDDLocation(PolicyManagement.OpenMode.New_Record)
+        point.Show()
+        Session.Find(Of TextBox)(point, "txtName").Text = name
+        Session.Find(Of Button)(point, "btnSave").PerformClick()
+        Assert.Equal(DialogResult.OK, point.DialogResult)
+        point.Close()
+        Dim form = Open("mnuDDPolicy")
+        Dim listed = Session.Find(Of DataGridView)(form, "dgvDDLocation").Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(2).Value) = name)
+        Assert.NotEqual("", CStr(listed.Cells(3).Value))
         form.Close()
     End Sub
 
@@ -324,5 +403,26 @@ Partial Public Class PolicyJobTests
         Dim priority = Session.Find(Of DataGridView)(form, "dgvPriority")
         Assert.Equal(Scalar("select prioid from lib_acqprio order by weight fetch first 1 rows only"), CStr(priority.Rows(0).Cells("PRIOID").Value))
         form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M17_TheTemplateTabListsTheBranchsThaiDocuments()
+        Dim form = Open("mnuPOAcq")
+        Dim tabs = Session.Find(Of TabControl)(form, "TCPOACQMain")
+        Assert.Empty(Session.Answering("OK", Sub() tabs.SelectedTab = Session.Find(Of TabPage)(form, "tpTemplate")))
+        Dim documents = Session.Find(Of DataGridView)(form, "dgvDocList").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("DOCID").Value))
+        Dim seeded = db.GetRows("select docid from lib_acqdocumenttemplate where locationid=:l and language='tha' and doctype=1 order by docid",
+                                {New SQLParam(":l", Library.LibConfig.LocationID)}).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)
+        Assert.NotEmpty(seeded)
+        Assert.Equal(seeded, documents)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M17_ASuggestingPositionIsAskedForBeforeItIsSaved()
+        Dim dialog As New PolicyManagement.FrmPOAcqAddPosSugg(0)
+        dialog.Show()
+        Assert.Equal({"กรุณาเลือกข้อมูล"}, Session.Answering("OK", Sub() Session.Find(Of Button)(dialog, "btnSave").PerformClick()))
+        dialog.Close()
     End Sub
 End Class
