@@ -144,14 +144,45 @@ namespace Oracle.ManagedDataAccess.Client
             return rows;
         }
 
+        /// <summary>
+        /// Runs cmd; where MariaDB refuses a repeated table alias that Oracle takes (1066), runs it
+        /// again with the repeats told apart (SqlTranslator.Unalias).
+        /// </summary>
+        private static T Run<T>(MySqlCommand cmd, Func<MySqlCommand, T> run)
+        {
+            try
+            {
+                return run(cmd);
+            }
+            catch (MySqlException ex) when (ex.ErrorCode == MySqlErrorCode.NonUniqueTable)
+            {
+                string text = SqlTranslator.Unalias(cmd.CommandText, System.Text.RegularExpressions.Regex.Match(ex.Message, "'([^']+)'").Groups[1].Value, table =>
+                {
+                    var names = new HashSet<string>();
+                    using (var c = cmd.Connection.CreateCommand())
+                    {
+                        c.Transaction = cmd.Transaction;
+                        c.CommandText = "select lower(column_name) from information_schema.columns where table_schema = database() and table_name = @t";
+                        c.Parameters.AddWithValue("@t", table.ToLowerInvariant());
+                        using (var r = c.ExecuteReader())
+                            while (r.Read()) names.Add(r.GetString(0));
+                    }
+                    return names;
+                });
+                if (text == cmd.CommandText) throw;
+                cmd.CommandText = text;
+                return Run(cmd, run);
+            }
+        }
+
         public override int ExecuteNonQuery()
         {
             try
             {
                 using (var cmd = Build())
                 {
-                    if (_outs.Count == 0) return cmd.ExecuteNonQuery();
-                    using (var r = cmd.ExecuteReader())
+                    if (_outs.Count == 0) return Run(cmd, c => c.ExecuteNonQuery());
+                    using (var r = Run(cmd, c => c.ExecuteReader()))
                     {
                         int rows = ReadOuts(r);
                         return CommandType == CommandType.StoredProcedure ? r.RecordsAffected : rows;
@@ -170,10 +201,10 @@ namespace Oracle.ManagedDataAccess.Client
             {
                 using (var cmd = Build())
                 {
-                    if (_outs.Count == 0) return OracleDataReader.Convert(cmd.ExecuteScalar());
+                    if (_outs.Count == 0) return OracleDataReader.Convert(Run(cmd, c => c.ExecuteScalar()));
                     // As in ODP.NET, a call or a RETURNING ... INTO hands its values back only through
                     // the out-parameters.
-                    using (var r = cmd.ExecuteReader())
+                    using (var r = Run(cmd, c => c.ExecuteReader()))
                         ReadOuts(r);
                     return null;
                 }
@@ -193,7 +224,7 @@ namespace Oracle.ManagedDataAccess.Client
             try
             {
                 var cmd = Build();
-                var reader = new OracleDataReader(cmd.ExecuteReader(behavior), cmd);
+                var reader = new OracleDataReader(Run(cmd, c => c.ExecuteReader(behavior)), cmd);
                 _connection.OpenReader = reader;
                 return reader;
             }

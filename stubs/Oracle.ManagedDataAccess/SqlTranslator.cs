@@ -3,7 +3,7 @@
 // forms MariaDB can't parse or reads otherwise are rewritten here (RETURNING ... INTO, MERGE INTO
 // ... USING dual, INSERT ALL, LOCK TABLE, UPDATE of an inline view, FULL OUTER JOIN, CONNECT BY LEVEL, recursive
 // WITH, LISTAGG ... WITHIN GROUP, date + n, EXTRACT from t1 - t2, DELETE without FROM, names MariaDB
-// reserves), and Oracle functions go to MariaDB's or to the stored functions of
+// reserves, a table alias repeated in one FROM list), and Oracle functions go to MariaDB's or to the stored functions of
 // stubs/mariadb/oracle_functions.sql.
 using System.Collections.Generic;
 using System.Linq;
@@ -229,6 +229,42 @@ namespace Oracle.ManagedDataAccess.Client
             }
             args.Add(s.Substring(start).Trim());
             return args;
+        }
+
+        /// <summary>
+        /// Two tables of one FROM list under the same alias, which Oracle takes and MariaDB refuses
+        /// (error 1066): each repeat gets an alias of its own, and each "alias.column" of that query
+        /// block goes to the one of its tables that has the column, as Oracle resolves it (a column
+        /// that more than one of them has is ORA-00918). columns gives a table's column names.
+        /// </summary>
+        internal static string Unalias(string sql, string alias, System.Func<string, ICollection<string>> columns)
+        {
+            var literals = new List<string>();
+            string s = Mask(sql, literals);
+            var opens = new List<int>();
+            for (int i = 0; i < s.Length; i++) if (s[i] == '(') opens.Add(i);
+            // The query block of a position: the innermost parentheses around it (-1: the statement).
+            System.Func<int, int> block = at => opens.Where(o => o < at && Close(s, o) > at).DefaultIfEmpty(-1).Max();
+            var uses = Regex.Matches(s, @"\b(\w+)\s+(?:as\s+)?" + Regex.Escape(alias) + @"\b(?!\s*\.)", I).Cast<Match>()
+                .Where(m => columns(m.Groups[1].Value).Count > 0).ToList();
+            var edits = new SortedDictionary<int, KeyValuePair<int, string>>();
+            foreach (var group in uses.GroupBy(m => block(m.Index)).Where(g => g.Count() > 1))
+            {
+                int start = group.Key + 1, end = group.Key < 0 ? s.Length : Close(s, group.Key);
+                var tables = group.Select((m, n) => new { Name = n == 0 ? alias : alias + "_ora" + n, Columns = columns(m.Groups[1].Value), Use = m }).ToList();
+                foreach (var t in tables.Skip(1))
+                    edits[t.Use.Groups[0].Index] = new KeyValuePair<int, string>(t.Use.Length, t.Use.Groups[1].Value + " " + t.Name);
+                foreach (Match r in Regex.Matches(s.Substring(start, end - start), @"\b" + Regex.Escape(alias) + @"\s*\.\s*(\w+)", I))
+                {
+                    int at = start + r.Index;
+                    if (block(at) != group.Key) continue; // a reference of an inner query block
+                    var owners = tables.Where(t => t.Columns.Contains(r.Groups[1].Value.ToLowerInvariant())).ToList();
+                    if (owners.Count > 1) throw new OracleException(918, "ORA-00918: column ambiguously defined", null);
+                    if (owners.Count == 1) edits[at] = new KeyValuePair<int, string>(r.Length, owners[0].Name + "." + r.Groups[1].Value);
+                }
+            }
+            foreach (var e in edits.Reverse()) s = s.Substring(0, e.Key) + e.Value.Value + s.Substring(e.Key + e.Value.Key);
+            return Unmask(s, literals);
         }
 
         /// <summary>
