@@ -624,6 +624,9 @@ Partial Public Class FrmSelectAcq
         If BudgetList.Count = 0 Then Exit Sub
         If MessageBox.Show(getMessage("ยืนยันการจัดทำใบสั่งซื้อหรือไม่"), "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> DialogResult.Yes Then Exit Sub
         Dim chosen As String = SGIDList
+        ' The copies are ordered from their title's publisher, the vendor the purchase order page
+        ' groups them by, unless they already have one.
+        Call New DbExecute().Execute("update lib_acqitem i set vdid = (select b.publisherid from lib_acqbib b where b.acqbibid = i.acqbibid) where i.vdid is null and i.acqitemid in (" & chosen & ")")
         For Each pcs As String In New String() {"300", "301"}
             Dim ids As New List(Of String)
             For Each id As String In chosen.Split(","c)
@@ -725,7 +728,7 @@ Partial Public Class FrmSelectAcq
         If dgvSuggestion.CurrentRow IsNot Nothing Then dgvSuggestion.CurrentRow.Cells("ColCheck").Value = Not CBool(dgvSuggestion.CurrentRow.Cells("ColCheck").Value)
     End Sub
 
-    Private Sub ckbAll_MouseCaptureChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ckbAll.MouseCaptureChanged
+    Private Sub ckbAll_MouseCaptureChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ckbAll.Click
         For Each row As DataGridViewRow In dgvSuggestion.Rows
             row.Cells("ColCheck").Value = ckbAll.Checked
         Next

@@ -122,13 +122,11 @@ Public Class AcqJobTests
         Dim acqbibid = SendSuggestion(sgid)
         SelectForOrder(acqbibid)
         Dim form = Open("waitorder")
-        ' The vendor the title is ordered from (a quotation's chosen vendor in the program).
-        db.Execute("update lib_acqitem set vdid = 1 where acqbibid = :b", New SQLParam(":b", acqbibid))
         ' Approval document for the title's budget unit.
         Dim apv = Field(Of UserControl)(form, "ucAPVResource")
         Choose(Field(Of DataGridView)(apv, "dgvList"), "upid", Scalar("select max(upid) from lib_acqitem where acqbibid = :b", New SQLParam(":b", acqbibid)))
         Dim asked = Run("Yes", Sub() Session.Raise(apv, "CreateDocument", Nothing, EventArgs.Empty))
-        Assert.True(Scalar("select count(*) from lib_acqitem where acqbibid = :b and processid = 302 and vdid = 1", New SQLParam(":b", acqbibid)) <> "0", String.Join(" | ", asked))
+        Assert.True(Scalar("select count(*) from lib_acqitem where acqbibid = :b and processid = 302 and vdid = 2", New SQLParam(":b", acqbibid)) <> "0", String.Join(" | ", asked))
         Assert.Contains("FrmShowDocument", asked)
         ' Approval: the approver approves every title of the document.
         Dim tabs = Field(Of TabControl)(form, "tabApprove")
@@ -145,7 +143,8 @@ Public Class AcqJobTests
         Assert.True(asked.Count = 0, String.Join(" | ", asked))
         Dim po = Field(Of UserControl)(form, "ucPO")
         Dim vendors = Field(Of DataGridView)(po, "dgvPO")
-        Choose(vendors, "Colvdid1", "1")
+        ' Create PO gave the copies their title's publisher (2) as the vendor the order goes to.
+        Choose(vendors, "Colvdid1", "2")
         Session.Raise(po, "dgvPO_SelectionChanged", vendors, EventArgs.Empty)
         asked = Run("Yes", Sub() Session.Raise(po, "btnCreatePO_Click", Nothing, EventArgs.Empty))
         Assert.True(Scalar("select count(*) from lib_acqitem where acqbibid = :b and processid = 601", New SQLParam(":b", acqbibid)) <> "0", String.Join(" | ", asked))
@@ -160,7 +159,7 @@ Public Class AcqJobTests
         Dim grid = Field(Of DataGridView)(recp, "DgvReceipt")
         Dim asked = Run("OK", Sub() Session.Raise(recp, "btnAdd_Click", Nothing, EventArgs.Empty))
         ' The vendor's ordered copies.
-        Global.Acquisition.ComboValue.SelectValue(Field(Of ComboBox)(recp, "cmbVendor"), 1)
+        Global.Acquisition.ComboValue.SelectValue(Field(Of ComboBox)(recp, "cmbVendor"), 2)
         asked.AddRange(Run("OK", Sub() Session.Raise(recp, "cmbVendor_SelectionChangeCommitted", Nothing, EventArgs.Empty)))
         Tick(grid, "Colacqbibid", acqbibid)
         asked.AddRange(Run("OK", Sub() Session.Raise(recp, "btnAdd_Click", Nothing, EventArgs.Empty)))
@@ -337,7 +336,7 @@ Public Class AcqJobTests
         Dim balance = CDec(Scalar("select balancetemp from lib_acqunitpolicy where upid = 1"))
         Dim acqbibid = OrderTitle("5")
         Assert.Equal(balance - 3 * 420D, CDec(Scalar("select balancetemp from lib_acqunitpolicy where upid = 1")))
-        Assert.Equal("3", Scalar("select count(*) from lib_acqitem i join lib_acqorderitem o on i.acqitemid = o.acqitemid join lib_acqorder r on o.orderid = r.orderid where i.acqbibid = :b and i.processid = 601 and r.vdid = 1", New SQLParam(":b", acqbibid)))
+        Assert.Equal("3", Scalar("select count(*) from lib_acqitem i join lib_acqorderitem o on i.acqitemid = o.acqitemid join lib_acqorder r on o.orderid = r.orderid where i.acqbibid = :b and i.processid = 601 and r.vdid = 2", New SQLParam(":b", acqbibid)))
     End Sub
 
     <Fact>
