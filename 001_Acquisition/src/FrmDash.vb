@@ -43,7 +43,7 @@ Public NotInheritable Class FrmDash
     ''' item counts are of titles (acqbibid), as the screens list them.
     ''' </summary>
     Private Shared ReadOnly tasks As String()() = {
-        New String() {"suggestion", "รายการเสนอแนะรอพิจารณา", "select count(*) from lib_acqsuggestion where sgstatus = 0"},
+        New String() {"suggestion", "รายการเสนอแนะรอพิจารณา", "select count(*) from lib_acqsuggestion where sgstatus = 1"},
         New String() {"selectacq", "รายการรอคัดเลือก", "select count(distinct acqbibid) from lib_acqitem where processid = 2"},
         New String() {"waitorder", "รายการรอตรวจสอบงบประมาณ", "select count(distinct acqbibid) from lib_acqitem where processid = 300"},
         New String() {"waitorder", "รายการรอจัดทำหนังสือขออนุมัติ", "select count(distinct acqbibid) from lib_acqitem where processid = 301"},

@@ -176,7 +176,8 @@ Public Class AcqJobTests
     Public Sub A01_DashboardCountsTheWaitingTasksAndOpensTheirScreens()
         Dim dash = DirectCast(Open("dashboard"), BelsaVik.ItfDash)
         Dim tasks = dash.getTaskList
-        Assert.Equal(Scalar("select count(*) from lib_acqsuggestion where sgstatus = 0"), tasks(0).Amount)
+        ' The suggestions waiting for consideration, which the suggestion screen lists.
+        Assert.Equal(Scalar("select count(*) from lib_acqsuggestion where sgstatus = 1"), tasks(0).Amount)
         Session.Answering("OK", Sub() dash.CallForm(4))
         Assert.Equal("FrmQuotation", BelsaVik.PublicVar.MainForm.ActiveMdiChild.GetType.Name)
         BelsaVik.PublicVar.MainForm.ActiveMdiChild.Close()
