@@ -65,7 +65,7 @@ Public Class FrmGrantUnit
     Private Function GetOfficerHavePremiss() As Boolean
         Try
             dtparthon = acqRecord.GetUnitRole
-            Dim pk(1) As DataColumn
+            Dim pk(0) As DataColumn
             ' OFFICERID is the key so Rows.Find(offID) can detect members already listed.
             pk(0) = dtparthon.Columns("OFFICERID")
 
@@ -131,7 +131,7 @@ Public Class FrmGrantUnit
 
                 dtBudgetUnitAll.Columns.Add("PremissFlag", GetType(String))
 
-                Dim pk(1) As DataColumn
+                Dim pk(0) As DataColumn
                 pk(0) = dtBudgetUnitAll.Columns("UNITID")
 
 
@@ -211,10 +211,9 @@ Public Class FrmGrantUnit
                 Dim numberRow As Integer = dgvBudgetUnit.Rows.Add
                 Dim objRow As DataGridViewRow = dgvBudgetUnit.Rows(numberRow)
 
-                ' Stored as the string "True"/"False". The save loop compares ToString with
-                ' "True", which also matches the Boolean values set by the toggle and select-all
-                ' handlers.
-                objRow.Cells(ColckUnit.Name).Value = IIf(dr.Item("PremissFlag").ToString = "1", CStr(True), CStr(False))
+                ' Stored as a Boolean, as the toggle and select-all handlers store it (Mono draws
+                ' the string "True" unticked). The save loop compares ToString with "True".
+                objRow.Cells(ColckUnit.Name).Value = dr.Item("PremissFlag").ToString = "1"
                 objRow.Cells(ColUnitID.Name).Value = dr.Item("unitid").ToString
                 objRow.Cells(ColUnit.Name).Value = dr.Item("unitname").ToString
                 objRow.Cells(ColBudget.Name).Value = dr.Item("budgetname").ToString

@@ -187,6 +187,10 @@ Public Class AcqJobTests
     Public Sub A02_OfficerGrantedEveryBudgetUnit()
         Dim form = Open("SetUnitRole")
         Assert.Equal("1", CStr(Field(Of DataGridView)(form, "dgvParthon").CurrentRow.Cells("ColParID").Value))
+        ' The unit the seed grants him shows ticked (as a Boolean, which Mono draws), the other not.
+        Dim ticks = Field(Of DataGridView)(form, "dgvBudgetUnit").Rows.Cast(Of DataGridViewRow).ToDictionary(Function(r) CStr(r.Cells("ColUnitID").Value), Function(r) r.Cells("ColckUnit").Value)
+        Assert.Equal(True, ticks("1"))
+        Assert.Equal(False, ticks("2"))
         Field(Of CheckBox)(form, "cbAll").Checked = True
         Dim asked = Run("Yes", Sub() Session.Raise(form, "btSave_Click", Nothing, EventArgs.Empty))
         Assert.True(Scalar("select count(*) from lib_acqrecunitrole where officerid = 1") = "2", String.Join(" | ", asked))
