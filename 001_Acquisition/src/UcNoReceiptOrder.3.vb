@@ -57,6 +57,9 @@ Partial Public Class UcNoReceiptOrder
                             ItemID = ItemID + it.ToString() + ","
                         Next
                         ItemID = Mid(ItemID, 1, (Len(ItemID) - 1))
+                        ' The extra costs of the receipt (DlgAddReceipt) are shared over these copies,
+                        ' as Add_Examine leaves them in acqitemidlist.
+                        acqitemidlist = ItemID
                         For Each it As String In ArrItemID
                             If RecepitQTY = 0 Then Continue For
                             If ReceiptCount <> RecepitQTY Then

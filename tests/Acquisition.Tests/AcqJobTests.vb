@@ -165,9 +165,12 @@ Public Class AcqJobTests
         asked.AddRange(Run("OK", Sub() Session.Raise(recp, "btnAdd_Click", Nothing, EventArgs.Empty)))
         Field(Of TextBox)(recp, "txtReceiptNo").Text = receiptNo
         Field(Of TextBox)(recp, "txtINVCode").Text = "INV-" & receiptNo
-        ' No extra costs: the dialog that asks for them is cancelled.
-        Dim noExtra = New Dictionary(Of String, Action(Of Form)) From {{"DlgAddReceipt", Sub(d) d.DialogResult = DialogResult.Cancel}}
-        asked.AddRange(Run("Yes", Sub() Session.Raise(recp, "btnAdd_Click", Nothing, EventArgs.Empty), noExtra))
+        ' A delivery cost of 50 on the receipt, shared over the copies received.
+        Dim extra = New Dictionary(Of String, Action(Of Form)) From {{"DlgAddReceipt", Sub(d)
+                                                                                          Field(Of TextBox)(d, "txtTotalMoney").Text = "50"
+                                                                                          Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                                                                      End Sub}}
+        asked.AddRange(Run("Yes", Sub() Session.Raise(recp, "btnAdd_Click", Nothing, EventArgs.Empty), extra))
         form.Close()
         Return asked
     End Function
@@ -381,6 +384,9 @@ Public Class AcqJobTests
         ' The copy's invoice price (shown as 2,400.00) is recorded and charged to the budget.
         Assert.Equal("2400", Scalar("select e.price from lib_acqexamine e join lib_acqitem i on e.acqitemid = i.acqitemid where i.acqbibid = :b", New SQLParam(":b", acqbibid)))
         Assert.Equal("-2400", Scalar("select realamount from lib_acqtransaction where tstypeid = 10 and acqitemid in (select acqitemid from lib_acqitem where acqbibid = :b)", New SQLParam(":b", acqbibid)))
+        ' The delivery cost is charged too (it failed on the copies' list, which only a later
+        ' inspection filled).
+        Assert.True(Scalar("select count(*) from lib_acqtransaction where tstypeid in (16, 17) and acqtstdocno = 'RC001'") = "2", String.Join(" | ", asked))
     End Sub
 
     <Fact>
