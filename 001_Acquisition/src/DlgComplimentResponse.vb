@@ -136,14 +136,15 @@ Public Class DlgComplimentResponse
                             Cmd.ExecuteNonQuery()
                             Cmd.Parameters.Clear()
 
-                            ' Selects the items of this request that have history type 8, and only
-                            ' while the document's sendflag is 1.
+                            ' Selects the items of this row's title in this request that have history
+                            ' type 8, and only while the document's sendflag is 1.
                             strSQL = "select i.acqitemid from lib_acqcmpitem ci,lib_acqcmpdoc c,lib_acqitem i,lib_acqcreatehistory h,lib_acqcmpresource r"
                             strSQL &= " where ci.acqitemid=r.sgid and ci.cmpid=c.cmpid"
                             strSQL &= " and h.acqitemid=i.acqitemid and h.sgid=r.sgid"
                             strSQL &= " and h.CRTYPEID=8"
                             strSQL &= " and c.cmpid=:cmpid"
                             strSQL &= " and c.sendflag=1"
+                            strSQL &= " and r.sgid=:acqbibid"
 
                             Dim rdt As New DataTable
                             Dim dad5 As New Oracle.ManagedDataAccess.Client.OracleDataAdapter(strSQL, db.Conn)
@@ -151,6 +152,7 @@ Public Class DlgComplimentResponse
                             ' txtCMPID is read-only and was set from _CMPID, so this binds the
                             ' same request id.
                             dad5.SelectCommand.Parameters.Add(New Oracle.ManagedDataAccess.Client.OracleParameter("cmpid", txtCMPID.Text))
+                            dad5.SelectCommand.Parameters.Add(New Oracle.ManagedDataAccess.Client.OracleParameter("acqbibid", acqbibid))
                             dad5.Fill(rdt)
                             If rdt Is Nothing OrElse rdt.Rows.Count = 0 Then
 
