@@ -162,8 +162,10 @@ Public Class FrmSendDoc
                 oCmd.Parameters.Clear()
 
                 'ถ้า Process ID=การจัดหา และ การจัดหา ให้ Update Process หลัง = 503 ลงข้อมูลจัดหา
-                strSQL = "select ci.acqitemid from lib_acqthkitem ci,lib_acqthkdoc c,lib_acqitem i"
-                strSQL &= " where ci.acqitemid=i.acqitemid and ci.thkid=c.thkid"
+                ' The letter's items hold the gifts' sgid; their purchase items are found through
+                ' the gift history (type 8), as Send_CPM finds them.
+                strSQL = "select i.acqitemid from lib_acqthkitem ci,lib_acqthkdoc c,lib_acqitem i,lib_acqcreatehistory h"
+                strSQL &= " where ci.acqitemid=h.sgid and h.acqitemid=i.acqitemid and h.CRTYPEID=8 and ci.thkid=c.thkid"
                 strSQL &= " and c.thkid=" & CLng(Me.txtCmpid.Text)
                 ' This reads the sendflag written earlier in the same transaction, so rows come
                 ' back only when rdbSend was chosen.
