@@ -192,8 +192,9 @@ Partial Public Class Resource
                 dtBib.Columns.Add("Complete", GetType(System.Drawing.Bitmap))
                 dtBib.Columns.Add("ToolTip", GetType(System.String))
                 dtBib.Columns.Add("CompleteComment", GetType(System.String))
-                dtBib.Columns.Add("createdate", GetType(System.String))
-                dtBib.Columns.Add("createtime", GetType(System.String))
+                ' createdate and createtime come with the query (b): Oracle names those CREATEDATE
+                ' and CREATETIME, so adding them again in lower case gave two more empty columns
+                ' there, and here (names as written) "already belongs to this DataTable".
 
                 Dim msg As String = ""
 
