@@ -53,6 +53,7 @@ Partial Class FrmResponseEdit
         Me.dtpQuoNo = New System.Windows.Forms.DateTimePicker()
         Me.Label15 = New System.Windows.Forms.Label()
         Me.txtVendorName = New System.Windows.Forms.TextBox()
+        Me.lblTitle = New System.Windows.Forms.Label()
         Me.lblTitleAuthor = New System.Windows.Forms.Label()
         Me.FlowLayoutPanel2 = New System.Windows.Forms.FlowLayoutPanel()
         Me.Label17 = New System.Windows.Forms.Label()
