@@ -9,10 +9,11 @@ Partial Public Class AcqSerialClass
         Dim DbExecute As New BelsaVik.Database.DbExecute
         Try
             Dim location As String
-            ' Only the vendor name fallback order and the address column differ between the
-            ' branches; the rest of the SQL must stay identical in both.
+            ' Only the vendor name fallback order and the address column (English under the Thai
+            ' column's name, which the letter reads) differ between the branches; the rest of the
+            ' SQL must stay identical in both.
             If BelsaVik.LocalSettings.Default.SysCulture.ToString = "en" Then
-                strSQL = "select distinct nvl(c.vdnameeng,c.vdnameth) as vdname,c.VDCONTECTPERSON,c.VDADDRENG,c.VDPOSTCODE,c.VDPROVINCE,"
+                strSQL = "select distinct nvl(c.vdnameeng,c.vdnameth) as vdname,c.VDCONTECTPERSON,c.VDADDRENG as VDADDRTH,c.VDPOSTCODE,c.VDPROVINCE,"
                 strSQL &= " d.langcode, b.locationid,a.holdingid, a.tagline , i.vdid,d.title,d.isbn,"
                 strSQL &= " dd.docname,dd.subject,dd.body,dd.footer,dd.patron,dd.position,"
                 ' Correlated on the outer holding, so the group by yields at most one row; hcount
