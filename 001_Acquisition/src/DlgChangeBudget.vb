@@ -375,10 +375,10 @@ Public Class DlgChangeBudget
         Next
     End Sub
     ''' <summary>
-    ''' Runs when mouse capture changes, after the click has already toggled ckbAll.Checked, so the
+    ''' Runs on the click, after it has already toggled ckbAll.Checked, so the
     ''' rows follow the box's new state.
     ''' </summary>
-    Private Sub ckbAll_MouseCaptureChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbAll.MouseCaptureChanged
+    Private Sub ckbAll_MouseCaptureChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbAll.Click
         If dgvResource.RowCount > 0 Then
             Try
                 Me.Cursor = Cursors.WaitCursor

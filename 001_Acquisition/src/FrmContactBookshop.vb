@@ -227,7 +227,7 @@ Public Class FrmContactBookshop
 
     End Sub
 
-    Private Sub ckbAll_MouseCaptureChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckbAll.MouseCaptureChanged
+    Private Sub ckbAll_MouseCaptureChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckbAll.Click
         If dgvVendor.RowCount > 0 Then
             Try
                 Me.Cursor = Cursors.WaitCursor

@@ -504,7 +504,7 @@ Public Class FrmCreateComplimentDoc
     End Sub
 
 #Region "CheckBox"
-    Private Sub ckbAll_MouseCaptureChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbAll.MouseCaptureChanged
+    Private Sub ckbAll_MouseCaptureChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbAll.Click
         'รายการสำเนา
         If dgvSuggestion.RowCount > 0 Then
             Try

@@ -660,7 +660,7 @@ Public Class FrmCreateThanksDoc
         End If
     End Sub
 
-    Private Sub ckbAll_MouseCaptureChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckbAll.MouseCaptureChanged
+    Private Sub ckbAll_MouseCaptureChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckbAll.Click
         If dgvSuggestion.RowCount > 0 Then
             Try
                 Me.Cursor = Cursors.WaitCursor

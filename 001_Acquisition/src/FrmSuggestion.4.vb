@@ -43,10 +43,10 @@ Partial Public Class FrmSuggestion
     End Sub
 
     ''' <summary>
-    ''' This reads ckbAll.Checked when mouse capture changes and copies it to column 0 of every row.
+    ''' This reads ckbAll.Checked when the box is clicked and copies it to column 0 of every row.
     ''' DoEvents runs once per row, so other events can fire before the loop ends.
     ''' </summary>
-    Private Sub ckbAll_MouseCaptureChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckbAll.MouseCaptureChanged
+    Private Sub ckbAll_MouseCaptureChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckbAll.Click
         If dgvSuggestion.RowCount > 0 Then
 
             Try

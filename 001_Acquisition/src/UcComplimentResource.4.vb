@@ -186,7 +186,7 @@ Partial Public Class UcComplimentResource
         End If
     End Sub
 
-    Private Sub ckbAll_MouseCaptureChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ckbAll.MouseCaptureChanged
+    Private Sub ckbAll_MouseCaptureChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ckbAll.Click
         If dgvSuggestion.RowCount > 0 Then
             Try
                 Me.Cursor = Cursors.WaitCursor
@@ -267,7 +267,7 @@ Partial Public Class UcComplimentResource
         End If
     End Sub
 
-    Private Sub ckbVendor_MouseCaptureChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ckbVendor.MouseCaptureChanged
+    Private Sub ckbVendor_MouseCaptureChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ckbVendor.Click
         If dgvSuggestion.RowCount > 0 Then
             Me.Cursor = Cursors.WaitCursor
             For i = 0 To dgvSuggestion.RowCount - 1

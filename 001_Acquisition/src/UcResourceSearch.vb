@@ -1111,11 +1111,11 @@ Public Class UcResourceSearch
     End Sub
 
     ''' <summary>
-    ''' This is handled on mouse capture change rather than CheckedChanged. Code that sets
+    ''' This is handled on the box's click rather than CheckedChanged. Code that sets
     ''' ckbAll.Checked, as Select_ACQITEMIDList and the cell click handler do, therefore does not
     ''' retick or clear the rows.
     ''' </summary>
-    Private Sub ckbAll_MouseCaptureChanged(sender As Object, e As EventArgs) Handles ckbAll.MouseCaptureChanged
+    Private Sub ckbAll_MouseCaptureChanged(sender As Object, e As EventArgs) Handles ckbAll.Click
         If dgvSuggestion.RowCount > 0 Then
             Try
                 Me.Cursor = Cursors.WaitCursor
