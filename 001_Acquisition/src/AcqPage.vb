@@ -44,6 +44,8 @@ Public Class AcqPage
         tsTool.GripStyle = ToolStripGripStyle.Hidden
         tsTool.Items.Add(New ToolStripLabel(BelsaVik.MessageLanguage.getMessage(Me.GetType, "ค้นหา")))
         tsTool.Items.Add(txtKeyword)
+        ' Mono lays a tool strip text box out at its box's preferred width, which it makes 0.
+        txtKeyword.TextBox.MinimumSize = New Size(160, 0)
         Dim search As New ToolStripButton(BelsaVik.MessageLanguage.getMessage(Me.GetType, "ค้นหา"), My.Resources.Search24x24)
         tsTool.Items.Add(search)
         tsTool.Items.Add(New ToolStripButton(BelsaVik.MessageLanguage.getMessage(Me.GetType, "รีเฟรช"), My.Resources.ReFresh24x24, Sub() ClearSearch()))
