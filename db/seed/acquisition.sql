@@ -41,6 +41,7 @@ insert into lib_acqprocessstatus (pcsid, pcsdetailthai, pcsdetaileng, sendmailfl
  (603, 'ตรวจรับแล้ว (เงินสด)', 'Received (cash)', 1),
  (604, 'ส่งคืนผู้ขาย', 'Returned to the vendor', 0),
  (702, 'ซื้อด้วยเงินสดแล้ว', 'Bought with cash', 0),
+ (703, 'ซื้อด้วยเงินยืมทดรองจ่ายแล้ว', 'Bought with a cash advance', 0),
  (704, 'เบิกเงินสดแล้ว', 'Cash requested', 0),
  (705, 'ยืมเงินทดรองจ่ายแล้ว', 'Cash advance made', 0),
  (801, 'ทวงถามผู้ขายแล้ว', 'Claimed from the vendor', 0),

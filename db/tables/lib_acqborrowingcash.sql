@@ -11,13 +11,13 @@ CREATE TABLE lib_acqborrowingcash (
     brcsubmitstatus NUMBER,
     createofficer VARCHAR2(255),
     printflag NUMBER,
-    recoverflag NUMBER,
+    recoverflag NUMBER DEFAULT 0,
     responsible VARCHAR2(255),
     returndate VARCHAR2(30),
     returnofficer NUMBER,
     sendmailflag NUMBER,
     totalborrowing VARCHAR2(255),
     totalinvoice VARCHAR2(255),
-    transferflag NUMBER,
+    transferflag NUMBER DEFAULT 0,
     upid NUMBER
 );

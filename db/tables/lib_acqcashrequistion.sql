@@ -10,10 +10,10 @@ CREATE TABLE lib_acqcashrequistion (
     crtstatus NUMBER,
     crtsubmitdate VARCHAR2(30),
     printflag NUMBER,
-    recoverflag NUMBER,
+    recoverflag NUMBER DEFAULT 0,
     responsible VARCHAR2(255),
     sendmailflag NUMBER,
     totalrequist NUMBER,
-    transferflag NUMBER,
+    transferflag NUMBER DEFAULT 0,
     upid NUMBER
 );
