@@ -438,6 +438,10 @@ Public Class AcqJobTests
         Dim asked = Run("Yes", Sub() Session.Raise(page, "btnCashReq_Click", Nothing, EventArgs.Empty), fill)
         Assert.Contains("โปรดระบุเลขที่ใบเสร็จ", asked)
         Assert.True(Scalar("select count(*) from lib_acqcashrequistionitem c join lib_acqitem i on c.acqitemid = i.acqitemid where i.acqbibid = :b", New SQLParam(":b", acqbibid)) = "1", String.Join(" | ", asked))
+        ' The requisition waits on its tab to be submitted.
+        Dim crtid = Scalar("select max(c.crtid) from lib_acqcashrequistionitem c join lib_acqitem i on c.acqitemid = i.acqitemid where i.acqbibid = :b", New SQLParam(":b", acqbibid))
+        Dim waiting = New Global.Acquisition.UcRequistion
+        Assert.Contains(crtid, Field(Of DataTable)(waiting, "ListRows").Rows.Cast(Of DataRow).Select(Function(r) r("crtid").ToString))
         form.Close()
     End Sub
 
