@@ -388,7 +388,7 @@ Public Class DlgAddOtherReceipt
                 MessageBox.Show(getMessage("ระบุจำนวนเงินเป็นตัวเลข"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 ' Invalid text is cleared and focus returned so the user must re-enter it.
                 txtAmount.Clear()
-                txtAmount.Focus()
+                BeginInvoke(New MethodInvoker(AddressOf txtAmount.Select))
                 Exit Sub
             End If
             ' Reformats for display, e.g. "1234.5" becomes "1,234.50"; CDbl accepts the commas

@@ -85,7 +85,7 @@ Public Class DlgAddReceipt
                 Else
                     MessageBox.Show(getMessage("ระบุค่าขนส่งเป็นตัวเลข"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     txtTransfer.Clear()
-                    txtTransfer.Focus()
+                    BeginInvoke(New MethodInvoker(AddressOf txtTransfer.Select))
                     Exit Sub
                 End If
             Else
@@ -111,7 +111,7 @@ Public Class DlgAddReceipt
                 Else
                     MessageBox.Show(getMessage("ระบุภาษีเป็นตัวเลข"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     txtTax.Clear()
-                    txtTax.Focus()
+                    BeginInvoke(New MethodInvoker(AddressOf txtTax.Select))
                     Exit Sub
                 End If
             Else

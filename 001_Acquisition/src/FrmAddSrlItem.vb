@@ -764,7 +764,7 @@ Public Class FrmAddSrlItem
                 Else
                     MessageBox.Show(getMessage("ระบุราคาเป็นตัวเลข"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Me.txtPrice.Clear()
-                    Me.txtPrice.Focus()
+                    BeginInvoke(New MethodInvoker(AddressOf txtPrice.Select))
                     Exit Sub
                 End If
             End If
@@ -790,13 +790,13 @@ Public Class FrmAddSrlItem
                     If CDbl(Me.txtNetprice.Text) > CDbl(Me.txtPrice.Text) Then
                         MessageBox.Show(getMessage("ราคาสุทธิต้องน้อยกว่าหรือเท่ากับราคาปก"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Me.txtNetprice.Clear()
-                        Me.txtNetprice.Select()
+                        BeginInvoke(New MethodInvoker(AddressOf txtNetprice.Select))
                         Exit Sub
                     End If
                 Else
                     MessageBox.Show(getMessage("ระบุราคาเป็นตัวเลข"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Me.txtNetprice.Clear()
-                    Me.txtNetprice.Select()
+                    BeginInvoke(New MethodInvoker(AddressOf txtNetprice.Select))
                     Exit Sub
                 End If
             End If

@@ -438,7 +438,7 @@ Public Class FrmAddVendor
         ' gate. Both paths pass the text through ReTextToInsert so they compare the same value.
         If txtNameThai.Text.Trim <> ("") And objSQL.Check_VendorRepeat("vdnameth", objClass.ReTextToInsert(txtNameThai.Text)) Then
             MessageBox.Show(getMessage("ชื่อ(ภาษาไทย) ซ้ำ"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            txtNameThai.Select()
+            BeginInvoke(New MethodInvoker(AddressOf txtNameThai.Select))
         Else
         End If
     End Sub
@@ -446,7 +446,7 @@ Public Class FrmAddVendor
     Private Sub txtNameEng_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNameEng.Leave
         If txtNameEng.Text.Trim <> "" And objSQL.Check_VendorRepeat("vdnameeng", objClass.ReTextToInsert(txtNameEng.Text)) Then
             MessageBox.Show(getMessage("ชื่อ(ภาษาอังกฤษ) ซ้ำ"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            txtNameEng.Select()
+            BeginInvoke(New MethodInvoker(AddressOf txtNameEng.Select))
         Else
 
         End If
@@ -456,7 +456,7 @@ Public Class FrmAddVendor
         ' Unlike the name checks, this one runs even when the code is empty.
         If objSQL.Check_VendorRepeat("vdcode", objClass.ReTextToInsert(txtVdcode.Text)) Then
             MessageBox.Show(getMessage("Vendor Code ซ้ำ"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            txtVdcode.Select()
+            BeginInvoke(New MethodInvoker(AddressOf txtVdcode.Select))
         Else
 
         End If
@@ -490,7 +490,7 @@ Public Class FrmAddVendor
         If txtEmail.TextLength > 0 Then
             If Not objClass.Check_EmailFormat(txtEmail.Text) Then
                 MessageBox.Show(getMessage("โปรดกรอกอีเมลให้ถูกต้อง"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                txtEmail.Select()
+                BeginInvoke(New MethodInvoker(AddressOf txtEmail.Select))
             Else
 
             End If
@@ -502,7 +502,7 @@ Public Class FrmAddVendor
         If txtPostCode.TextLength > 0 Then
             If txtPostCode.TextLength <> 5 Then
                 MessageBox.Show(getMessage("โปรดกรอกรหัสไปรษณีย์ให้ถูกต้อง"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                txtPostCode.Select()
+                BeginInvoke(New MethodInvoker(AddressOf txtPostCode.Select))
             Else
 
             End If

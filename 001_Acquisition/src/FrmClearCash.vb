@@ -405,7 +405,7 @@ Public Class FrmClearCash
                 Else
                     MessageBox.Show(getMessage("ระบุค่าดำเนินการ/ค่าธรรมเนียมเป็นตัวเลข"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     txtFee.Clear()
-                    txtFee.Select()
+                    BeginInvoke(New MethodInvoker(AddressOf txtFee.Select))
                     Exit Sub
                 End If
             Else

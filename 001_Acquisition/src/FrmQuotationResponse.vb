@@ -392,7 +392,7 @@ Public Class FrmQuotationResponse
                 Else
                     MessageBox.Show("ระบุราคาเป็นตัวเลข", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     txtNetPrice.Clear()
-                    txtNetPrice.Focus()
+                    BeginInvoke(New MethodInvoker(AddressOf txtNetPrice.Select))
                     Exit Sub
                 End If
 
@@ -434,7 +434,7 @@ Public Class FrmQuotationResponse
                 Else
                     MessageBox.Show("ระบุราคาเป็นตัวเลข", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     txtPrice.Clear()
-                    txtPrice.Focus()
+                    BeginInvoke(New MethodInvoker(AddressOf txtPrice.Select))
                     Exit Sub
                 End If
             Else

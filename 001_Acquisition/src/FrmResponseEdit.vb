@@ -322,7 +322,7 @@ Public Class FrmResponseEdit
                     MessageBox.Show(getMessage("ระบุราคาเป็นตัวเลข"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
                     txtNetPrice.Clear()
-                    txtNetPrice.Focus()
+                    BeginInvoke(New MethodInvoker(AddressOf txtNetPrice.Select))
 
                     Exit Sub
                 End If
@@ -348,7 +348,7 @@ Public Class FrmResponseEdit
                     MessageBox.Show(getMessage("ระบุราคาเป็นตัวเลข"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
                     txtPrice.Clear()
-                    txtPrice.Focus()
+                    BeginInvoke(New MethodInvoker(AddressOf txtPrice.Select))
 
                     Exit Sub
                 End If

@@ -250,7 +250,7 @@ Public Class UcBook
                 If MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "ระบุ ISBN : {0} ไม่ถูกต้อง  vbCrLf  ต้องการทำงานต่อหรือไม่", txtISBN.Text), "", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
                     Exit Sub
                 Else
-                    txtISBN.Select()
+                    BeginInvoke(New MethodInvoker(AddressOf txtISBN.Select))
                 End If
             End If
         End If
@@ -287,13 +287,13 @@ Public Class UcBook
                     If CDbl(txtNetprice.Text) > CDbl(txtPrice.Text) Then
                         MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "ราคาสุทธิต้องน้อยกว่าหรือเท่ากับราคาปก"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         txtNetprice.Clear()
-                        txtNetprice.Select()
+                        BeginInvoke(New MethodInvoker(AddressOf txtNetprice.Select))
                         Exit Sub
                     End If
                 Else
                     MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "ระบุราคาเป็นตัวเลข"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     txtNetprice.Clear()
-                    txtNetprice.Select()
+                    BeginInvoke(New MethodInvoker(AddressOf txtNetprice.Select))
                     Exit Sub
                 End If
             Else
@@ -327,7 +327,7 @@ Public Class UcBook
                 Else
                     MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "ระบุราคาเป็นตัวเลข"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     txtPrice.Clear()
-                    txtPrice.Focus()
+                    BeginInvoke(New MethodInvoker(AddressOf txtPrice.Select))
                     Exit Sub
                 End If
             Else

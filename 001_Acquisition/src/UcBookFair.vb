@@ -297,7 +297,7 @@ Public Class UcBookFair
                 If MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "ระบุ ISBN : {0} ไม่ถูกต้อง  vbCrLf  ต้องการทำงานต่อหรือไม่", Me.txtISBN.Text), "", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes Then
                     Exit Sub
                 End If
-                txtISBN.Select()
+                BeginInvoke(New MethodInvoker(AddressOf txtISBN.Select))
 
             End If
         End If
@@ -335,14 +335,14 @@ Public Class UcBookFair
                     If CDbl(Me.txtNetprice.Text) > CDbl(Me.txtPrice.Text) Then
                         MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "ราคาสุทธิต้องน้อยกว่าหรือเท่ากับราคาปก"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         txtNetprice.Clear()
-                        txtNetprice.Select()
+                        BeginInvoke(New MethodInvoker(AddressOf txtNetprice.Select))
                         Exit Sub
                     End If
 
                 Else
                     MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "ระบุราคาเป็นตัวเลข"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     txtNetprice.Clear()
-                    txtNetprice.Select()
+                    BeginInvoke(New MethodInvoker(AddressOf txtNetprice.Select))
                     Exit Sub
                 End If
             Else
@@ -376,7 +376,7 @@ Public Class UcBookFair
                 Else
                     MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "ระบุราคาเป็นตัวเลข"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Me.txtPrice.Clear()
-                    Me.txtPrice.Focus()
+                    BeginInvoke(New MethodInvoker(AddressOf txtPrice.Select))
                     Exit Sub
                 End If
             Else

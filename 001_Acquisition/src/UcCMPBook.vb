@@ -229,7 +229,7 @@ Public Class UcCMPBook
             If ISBN_ISSN.Verify(txtISBN.Text) = False Then
                 If MessageBox.Show(getMessage(Me.GetType, "ระบุ ISBN : {0} ไม่ถูกต้อง  vbCrLf  ต้องการทำงานต่อหรือไม่", txtISBN.Text), "", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes Then
                 Else
-                    txtISBN.Select()
+                    BeginInvoke(New MethodInvoker(AddressOf txtISBN.Select))
                 End If
             End If
         End If

@@ -281,7 +281,7 @@ Public Class UcCMPMap
                 If MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "ระบุ ISBN : {0} ไม่ถูกต้อง  vbCrLf  ต้องการทำงานต่อหรือไม่", txtISBN.Text), "", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
                     Exit Sub
                 Else
-                    txtISBN.Select()
+                    BeginInvoke(New MethodInvoker(AddressOf txtISBN.Select))
                 End If
             End If
         End If

@@ -278,7 +278,7 @@ Public Class UcComputerFile
             If check = False Then
                 If MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "ระบุ ISBN : {0} ไม่ถูกต้อง  vbCrLf  ต้องการทำงานต่อหรือไม่", txtISBN.Text), "", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
                 Else
-                    txtISBN.Select()
+                    BeginInvoke(New MethodInvoker(AddressOf txtISBN.Select))
                 End If
             End If
         End If
@@ -326,13 +326,13 @@ Public Class UcComputerFile
                     If CDbl(txtNetprice.Text) > CDbl(txtPrice.Text) Then
                         MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "ราคาสุทธิต้องน้อยกว่าหรือเท่ากับราคาปก"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         txtNetprice.Clear()
-                        txtNetprice.Select()
+                        BeginInvoke(New MethodInvoker(AddressOf txtNetprice.Select))
                         Return
                     End If
                 Else
                     MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "ระบุราคาเป็นตัวเลข"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     txtNetprice.Clear()
-                    txtNetprice.Select()
+                    BeginInvoke(New MethodInvoker(AddressOf txtNetprice.Select))
                     Return
                 End If
             Else
@@ -377,7 +377,7 @@ Public Class UcComputerFile
                 Else
                     MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "ระบุราคาเป็นตัวเลข"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     txtPrice.Clear()
-                    txtPrice.Focus()
+                    BeginInvoke(New MethodInvoker(AddressOf txtPrice.Select))
                     Return
                 End If
             Else

@@ -294,7 +294,7 @@ Public Class UcMap
                 ' box so it can be corrected.
                 If MessageBox.Show(getMessage(Me.GetType, "ระบุ ISBN : {0} ไม่ถูกต้อง  vbCrLf  ต้องการทำงานต่อหรือไม่", txtISBN.Text), "", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
                 Else
-                    txtISBN.Select()
+                    BeginInvoke(New MethodInvoker(AddressOf txtISBN.Select))
                 End If
             End If
         End If
@@ -343,13 +343,13 @@ Public Class UcMap
                 If (CDbl(txtNetprice.Text) > CDbl(txtPrice.Text)) Then
                     MessageBox.Show(getMessage(Me.GetType, "ราคาสุทธิต้องน้อยกว่าหรือเท่ากับราคาปก"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     txtNetprice.Clear()
-                    txtNetprice.Select()
+                    BeginInvoke(New MethodInvoker(AddressOf txtNetprice.Select))
                     Exit Sub
                 End If
             Else
                 MessageBox.Show(getMessage(Me.GetType, "ระบุราคาเป็นตัวเลข"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 txtNetprice.Clear()
-                txtNetprice.Select()
+                BeginInvoke(New MethodInvoker(AddressOf txtNetprice.Select))
                 Exit Sub
             End If
 
@@ -394,7 +394,7 @@ Public Class UcMap
             Else
                 MessageBox.Show(getMessage(Me.GetType, "ระบุราคาเป็นตัวเลข"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 txtPrice.Clear()
-                txtPrice.Focus()
+                BeginInvoke(New MethodInvoker(AddressOf txtPrice.Select))
                 Exit Sub
             End If
         Catch ex As Exception

@@ -215,7 +215,7 @@ Partial Public Class UcQuotationResponse
                 Else
                     MessageBox.Show("ระบุราคาเป็นตัวเลข", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     txtPrice.Clear()
-                    txtPrice.Focus()
+                    BeginInvoke(New MethodInvoker(AddressOf txtPrice.Select))
                     Exit Sub
                 End If
             Else
@@ -236,7 +236,7 @@ Partial Public Class UcQuotationResponse
                 Else
                     MessageBox.Show("ระบุราคาเป็นตัวเลข", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     txtNetPrice.Clear()
-                    txtNetPrice.Focus()
+                    BeginInvoke(New MethodInvoker(AddressOf txtNetPrice.Select))
                     Exit Sub
                 End If
             Else
