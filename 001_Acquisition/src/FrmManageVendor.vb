@@ -144,7 +144,8 @@ Public Class VendorPage
                 MessageBox.Show(db.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If
-            objVendor.InsertVendorHistory(r("vdid").ToString, 2, BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True))
+            ' The edit's history row (InsertVendorHistory gives its SQL).
+            db.Execute(objVendor.InsertVendorHistory(r("vdid").ToString, 2, BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True)))
         Next
         MessageBox.Show(Msg("บันทึกข้อมูลเรียบร้อยแล้ว"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Reload()
