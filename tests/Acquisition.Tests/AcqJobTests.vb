@@ -460,8 +460,13 @@ Public Class AcqJobTests
                                                                                   End Sub}}
         Dim asked = Run("Yes", Sub() Session.Raise(page, "AddVendor", Nothing, EventArgs.Empty), fill)
         Assert.Contains("โปรดระบุชื่อ (ภาษาไทย)", asked)
+        Assert.DoesNotContain(asked, Function(m) m.Contains("Index was out of range"))
         Assert.True(Scalar("select count(*) from lib_acqvendor where vdcode = 'V0100' and vendorflag = 1") = "1", String.Join(" | ", asked))
         Assert.Contains(Field(Of DataGridView)(page, "dgvList").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("vdcode").Value) = "V0100")
+        ' An edit saved from the list keeps its history.
+        Field(Of DataTable)(page, "ListRows").Rows.Cast(Of DataRow).First(Function(r) r("vdcode").ToString = "V0100")("vdfax") = "02-000-1234"
+        Run("OK", Sub() Session.Raise(page, "Save", Nothing, EventArgs.Empty))
+        Assert.Equal("1", Scalar("select count(*) from lib_acqvendorhistory h join lib_acqvendor v on h.vdid = v.vdid where v.vdcode = 'V0100' and h.crtypeid = 2"))
         form.Close()
     End Sub
 
