@@ -99,7 +99,7 @@ insert into lib_acqbudgetsourcelink (bgsourceid, upid) values (1, 1), (2, 2);
 -- The worklist's budget (FrmSetBudget, FrmGrantUnit, frmTransac): budget 1 open for the fiscal
 -- year, unit 1 granted to admin with 100,000 put in (action 1).
 insert into lib_acqrecbudget (budgetid, budgetcode, budgetname, opendate, opentime, closedate, closetime, status) values (1, 'FY2570', 'งบประมาณประจำปี 2570', '25691001', '0800', '25700930', '1700', 1);
-insert into lib_acqrecunit (unitid, budgetid, unitcode, unitname, parentunit, unitstatus, unitlock) values (1, 1, 'U01', 'ห้องสมุดกลาง', '0', 1, '0'), (2, 1, 'U02', 'คณะวิทยาศาสตร์', '0', 1, '0');
+insert into lib_acqrecunit (unitid, budgetid, unitcode, unitname, parentunit, unitstatus, unitlock) values (1, 1, 'U01', 'ห้องสมุดกลาง', null, 1, '0'), (2, 1, 'U02', 'คณะวิทยาศาสตร์', '1', 1, '0');
 insert into lib_acqrecunitrole (officerid, unitid) values (1, 1);
 insert into lib_acqrectransac (acqtransacid, transacdate, transactime, unitid, actid, forecastcost, availableamount, actualcost, actualbalance, officerid, note) values (1, '25691001', '0800', 1, 1, 100000, 100000, 100000, 100000, 1, 'ตั้งงบประมาณ');
 insert into lib_acqrecaction (actid, action) values (1, 'รับงบประมาณ'), (2, 'ตัดงบประมาณ'), (3, 'โอนงบประมาณ'), (4, 'รับโอนงบประมาณ'), (5, 'ยกเลิกรายการ'), (6, 'กำลังจัดซื้อ'), (7, 'เพิ่มคิว'), (8, 'เพิ่มหนังสือใหม่'), (9, 'จัดซื้อ'), (10, 'ปรับยอด'), (11, 'ปิดงบประมาณ'), (12, 'ปิดงบประมาณ'), (13, 'ลบรายการจัดหา'), (14, 'คืนงบประมาณ');
