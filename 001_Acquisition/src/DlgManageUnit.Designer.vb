@@ -514,7 +514,7 @@ Partial Class DlgManageUnit
         Me.TableLayoutPanel6.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 41.66667!))
         Me.TableLayoutPanel6.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 20.0!))
         Me.TableLayoutPanel6.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 58.33333!))
-        Me.TableLayoutPanel6.Controls.Add(Me.Label1, 0, 0)
+        Me.TableLayoutPanel6.Controls.Add(Me.Label1, 1, 0)
         Me.TableLayoutPanel6.Controls.Add(Me.tbxUnitName, 0, 0)
         Me.TableLayoutPanel6.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel6.Location = New System.Drawing.Point(153, 73)
@@ -555,7 +555,7 @@ Partial Class DlgManageUnit
         Me.TableLayoutPanel4.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 41.66667!))
         Me.TableLayoutPanel4.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 20.0!))
         Me.TableLayoutPanel4.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 58.33333!))
-        Me.TableLayoutPanel4.Controls.Add(Me.lblWarning, 0, 0)
+        Me.TableLayoutPanel4.Controls.Add(Me.lblWarning, 1, 0)
         Me.TableLayoutPanel4.Controls.Add(Me.tbxUnitCode, 0, 0)
         Me.TableLayoutPanel4.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel4.Location = New System.Drawing.Point(153, 38)

@@ -57,6 +57,9 @@ Public Class DlgManageUnit
         tbxUnitName.Text = String.Format("{0}-{1}", BUDGETCoDE, nodeCount)
         newnode.Tag = String.Format("{0}", nodeCount)
         NodeUnit.Nodes.Add(newnode)
+        ' Selected, as LoadUnit selects the first unit: Mono's tree selects none by itself, and the
+        ' unit buttons act on the selected node.
+        NodeUnit.SelectedNode = newnode
     End Sub
     Private Sub LoadUnit()
         Dim sorted As Boolean = False
