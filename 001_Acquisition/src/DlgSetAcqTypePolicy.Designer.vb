@@ -674,7 +674,8 @@ Partial Class DlgSetAcqTypePolicy
         'DlgSetAcqTypePolicy
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        ' At its designed size: Mono measures the default font smaller than 7x16 and shrank it.
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(510, 601)
         Me.MaximizeBox = False
         Me.MinimizeBox = False
