@@ -255,13 +255,14 @@ insert into lib_pinform (formid, formname, projectpath) values (101, 'FrmQuotati
 insert into lib_pinlink (pinid, formid, icon, defaultparameter) values (101, 101, 'Acquisition100', ''), (102, 102, 'Acquisition100', ''), (103, 103, 'Acquisition100', ''), (104, 104, 'Acquisition100', ''), (105, 105, 'Acquisition100', '');
 insert into lib_pinrole (officerid, pinid, pinorder, title) values (1, 101, 101, 'ใบเสนอราคา'), (1, 102, 102, 'จัดซื้อเงินสด'), (1, 103, 103, 'สัปดาห์หนังสือ'), (1, 104, 104, 'ประวัติการเสนอแนะ'), (1, 105, 105, 'แจ้งผู้ใช้');
 
--- Patrons who suggest titles (member id = user id, as the gift list joins them), and the patron
--- account of the officer admin (member 1), where the officer's location is read.
+-- Patrons who suggest titles (member id = user id, as the gift list and the selection's copies
+-- join them), and the patron account of the officer admin (member 1, user 1), where the officer's
+-- location is read and whom a title the officer adds names as its suggester.
 insert into lib_ptmember (memberid, prefixid, fnamethai, lnamethai, fnameeng, lnameeng, email, mobile) values (2001, 1, 'วิชัย', 'สอนดี', 'Wichai', 'Sondee', 'wichai@elverix.local', '0820000001'), (2002, 1, 'มาลี', 'ใฝ่รู้', 'Malee', 'Fairu', 'malee@elverix.local', '0820000002');
 insert into lib_ptuser (userid, memberid, barcode, usercode, pttypeid, locationid, userstatus, locked, priority, startdate, expiredate, currentdeposit, ddlocationid)
   select 2001, 2001, 'P2001', 'P2001', 1, 1, 1, 0, 0, '25600101', '25991231', 0, 0 from dual
   union all select 2002, 2002, 'P2002', 'P2002', 1, 1, 1, 0, 0, '25600101', '25991231', 0, 0 from dual
-  union all select 2000, 1, 'S0001', 'S0001', 1, 1, 1, 0, 0, '25600101', '25991231', 0, 0 from dual;
+  union all select 1, 1, 'S0001', 'S0001', 1, 1, 1, 0, 0, '25600101', '25991231', 0, 0 from dual;
 -- They are staff: the mail that tells suggesters of their titles' step reads the e-mail of an employee.
 insert into lib_ptemployee (userid) values (2001), (2002);
 insert into lib_acqlocationresp (locationid, officerid) values (1, 1);
