@@ -5,7 +5,7 @@
 insert into lib_parameter (`key`, value) values ('UseBookFair', 'TRUE');
 insert into lib_parameter (`key`, value) values ('UseAcqSerial', 'TRUE');
 insert into lib_parameter (`key`, value) values ('UseEDatabase', 'TRUE');
-insert into lib_parameter (`key`, value) values ('UseFastAcq', 'TRUE');
+insert into lib_parameter (`key`, value) values ('UseFastAcq', 'FALSE');
 insert into lib_parameter (`key`, value) values ('AcqStatusProcess', 'True');
 insert into lib_parameter (`key`, value) values ('AcqSendMail', '127.0.0.1;25;;acquisition@library.local');
 insert into lib_parameter (`key`, value) values ('EDBOpacUrl', 'http://127.0.0.1/opac');
