@@ -626,7 +626,9 @@ Partial Public Class FrmSelectAcq
         Dim chosen As String = SGIDList
         ' The copies are ordered from their title's publisher, the vendor the purchase order page
         ' groups them by, unless they already have one.
-        Call New DbExecute().Execute("update lib_acqitem i set vdid = (select b.publisherid from lib_acqbib b where b.acqbibid = i.acqbibid) where i.vdid is null and i.acqitemid in (" & chosen & ")")
+        For Each id As String In chosen.Split(","c)
+            Call New DbExecute().Execute("update lib_acqitem i set vdid = (select b.publisherid from lib_acqbib b where b.acqbibid = i.acqbibid) where i.vdid is null and i.acqitemid = :acqitemid", New SQLParam(":acqitemid", id))
+        Next
         For Each pcs As String In New String() {"300", "301"}
             Dim ids As New List(Of String)
             For Each id As String In chosen.Split(","c)
