@@ -442,6 +442,8 @@ Partial Class UcCompare
         Me.pnlSave.ResumeLayout(False)
         Me.pnlSave.PerformLayout()
         Me.TableLayoutPanel1.ResumeLayout(False)
+        ' Laid out now: under Mono nothing else lays out this undocked table, and Save stayed under Edit.
+        Me.TableLayoutPanel1.PerformLayout()
         Me.ResumeLayout(False)
 
     End Sub
