@@ -114,7 +114,9 @@ Partial Public Class DlgCreateRecord
                     SelectValue(cbbLanguage, cbbSelectLanguage)
                 End If
 
-                SelectValue(cbbLocation, cbbSelectLocation)
+                ' A record saved with "<-All Location->" has no location, which the worklist passes
+                ' as 0; it selects -1 again, as an empty language does.
+                SelectValue(cbbLocation, If(cbbSelectLocation = 0, -1, cbbSelectLocation))
                 SelectValue(cbbPrio, cbbSelectPRIO)
                 SelectValue(cbbProcess, ProcessID)
             Case 2

@@ -192,6 +192,17 @@ Public Class WorklistGiftsThanksTests
         Assert.Equal({"DlgCreateRecord", "DlgSelectBudgetUnit", "บันทึกข้อมูลเรียบร้อย"}, asked)
         Dim grid = Field(Of DataGridView)(form, "dgvProcurement")
         Assert.Equal("เกษตรไทย", CStr(grid.Rows(0).Cells("ColTitle").Value))
+        ' Saved with no location ("<-All Location->"), the record is edited: its net price changes.
+        Dim edit As Action(Of Form) = Sub(d)
+                                          Try
+                                              Session.Find(Of TextBox)(d, "tbxnetprice").Text = "250"
+                                              Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                          Finally
+                                              If d.Visible Then d.Close()
+                                          End Try
+                                      End Sub
+        asked = Run("OK", Sub() Session.Raise(form, "tsEdit_Click", Nothing, EventArgs.Empty), New Dictionary(Of String, Action(Of Form)) From {{"DlgCreateRecord", edit}})
+        Assert.True(Scalar("select netprice from lib_acqrecord where title = 'เกษตรไทย'") = "250", String.Join(" | ", asked))
         grid.Rows(0).Cells("ColCheck").Value = "True"
         Dim buy = New Dictionary(Of String, Action(Of Form)) From {
             {"DlgPurchaseDetail", Sub(d) Session.Raise(d, "btOk_Click", Nothing, EventArgs.Empty)},
@@ -199,8 +210,8 @@ Public Class WorklistGiftsThanksTests
                                End Sub}}
         asked = Run("Yes", Sub() Session.Raise(form, "tbsPurchase_Click", Nothing, EventArgs.Empty), buy)
         Assert.True(Scalar("select acqrecstatusid from lib_acqrecord where title = 'เกษตรไทย'") = "2", String.Join(" | ", asked))
-        ' Two copies at 300 come off the unit's balance.
-        Assert.Equal("-600", Scalar("select actualcost from lib_acqrectransac where acqtransacid = (select max(acqtransacid) from lib_acqrectransac where unitid = 1)"))
+        ' Two copies at 250 come off the unit's balance.
+        Assert.Equal("-500", Scalar("select actualcost from lib_acqrectransac where acqtransacid = (select max(acqtransacid) from lib_acqrectransac where unitid = 1)"))
         form.Close()
     End Sub
 End Class
