@@ -90,6 +90,15 @@ Public Class TreeGridNodeCollection
         Return node
     End Function
 
+    ''' <summary>
+    ''' A node that Add(values) already put here stays where it is (callers add the node they got
+    ''' from Nodes.Add("") once more, after filling its cells); it is no new node's first value.
+    ''' </summary>
+    Public Function Add(ByVal node As TreeGridNode) As TreeGridNode
+        If list.Contains(node) Then Return node
+        Return Add(node.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value).ToArray)
+    End Function
+
     ''' <summary>Removes every node below, with their rows.</summary>
     Public Sub Clear()
         For Each node As TreeGridNode In list
