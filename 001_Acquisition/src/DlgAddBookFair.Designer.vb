@@ -174,7 +174,8 @@ Partial Class DlgAddBookFair
         '
         Me.txtBBalanceTemp.BackColor = System.Drawing.SystemColors.Control
         Me.txtBBalanceTemp.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TableLayoutPanel5.SetColumnSpan(Me.txtBBalanceTemp, 6)
+        ' One column: under Mono a box spanning auto-sized columns gives them no width.
+        Me.TableLayoutPanel5.SetColumnSpan(Me.txtBBalanceTemp, 1)
         resources.ApplyResources(Me.txtBBalanceTemp, "txtBBalanceTemp")
         Me.txtBBalanceTemp.Name = "txtBBalanceTemp"
         Me.txtBBalanceTemp.ReadOnly = True
