@@ -13,7 +13,6 @@ CREATE TABLE lib_ptmember (
     lnamethai VARCHAR2(255),
     memberid NUMBER,
     mobile VARCHAR2(255),
-    pcsdetailthai CLOB,
     picpath VARCHAR2(255),
     postcode VARCHAR2(255),
     prefixid NUMBER,
