@@ -32,7 +32,8 @@ Public Class AcqPage
             grid.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.DisplayedCells
         Next
         dgvDetail.ReadOnly = True
-        Dim check As New DataGridViewCheckBoxColumn With {.Name = "ColCheck", .HeaderText = "", .Width = 30}
+        ' Its own width: sized to its displayed cells, Mono made the tick column 3 px wide.
+        Dim check As New DataGridViewCheckBoxColumn With {.Name = "ColCheck", .HeaderText = "", .Width = 30, .AutoSizeMode = DataGridViewAutoSizeColumnMode.None}
         dgvList.Columns.Add(check)
         grbList.Dock = DockStyle.Fill
         grbList.Controls.Add(dgvList)

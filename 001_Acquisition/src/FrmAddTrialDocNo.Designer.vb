@@ -77,7 +77,7 @@ Partial Class FrmAddTrialDocNo
         'TableLayoutPanel1
         '
         resources.ApplyResources(Me.TableLayoutPanel1, "TableLayoutPanel1")
-        Me.TableLayoutPanel1.Controls.Add(Me.cmbVendor, 0, 3)
+        Me.TableLayoutPanel1.Controls.Add(Me.cmbVendor, 1, 3)
         Me.TableLayoutPanel1.Controls.Add(Me.lblDate, 0, 2)
         Me.TableLayoutPanel1.Controls.Add(Me.lblCashID, 0, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.txtID, 1, 0)
@@ -160,7 +160,6 @@ Partial Class FrmAddTrialDocNo
         resources.ApplyResources(Me.txtApprover, "txtApprover")
         Me.txtApprover.BackColor = System.Drawing.SystemColors.Control
         Me.txtApprover.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TableLayoutPanel1.SetColumnSpan(Me.txtApprover, 2)
         Me.txtApprover.Name = "txtApprover"
         Me.txtApprover.ReadOnly = True
         '
