@@ -5,7 +5,7 @@
 insert into lib_parameter (`key`, value) values ('UseBookFair', 'TRUE');
 insert into lib_parameter (`key`, value) values ('UseAcqSerial', 'TRUE');
 insert into lib_parameter (`key`, value) values ('UseEDatabase', 'TRUE');
-insert into lib_parameter (`key`, value) values ('UseFastAcq', 'TRUE');
+insert into lib_parameter (`key`, value) values ('UseFastAcq', 'FALSE');
 insert into lib_parameter (`key`, value) values ('AcqStatusProcess', 'True');
 insert into lib_parameter (`key`, value) values ('AcqSendMail', '127.0.0.1;25;;acquisition@library.local');
 insert into lib_parameter (`key`, value) values ('EDBOpacUrl', 'http://127.0.0.1/opac');
@@ -41,6 +41,7 @@ insert into lib_acqprocessstatus (pcsid, pcsdetailthai, pcsdetaileng, sendmailfl
  (603, 'ตรวจรับแล้ว (เงินสด)', 'Received (cash)', 1),
  (604, 'ส่งคืนผู้ขาย', 'Returned to the vendor', 0),
  (702, 'ซื้อด้วยเงินสดแล้ว', 'Bought with cash', 0),
+ (703, 'ซื้อด้วยเงินยืมทดรองจ่ายแล้ว', 'Bought with a cash advance', 0),
  (704, 'เบิกเงินสดแล้ว', 'Cash requested', 0),
  (705, 'ยืมเงินทดรองจ่ายแล้ว', 'Cash advance made', 0),
  (801, 'ทวงถามผู้ขายแล้ว', 'Claimed from the vendor', 0),
@@ -98,7 +99,7 @@ insert into lib_acqbudgetsourcelink (bgsourceid, upid) values (1, 1), (2, 2);
 -- The worklist's budget (FrmSetBudget, FrmGrantUnit, frmTransac): budget 1 open for the fiscal
 -- year, unit 1 granted to admin with 100,000 put in (action 1).
 insert into lib_acqrecbudget (budgetid, budgetcode, budgetname, opendate, opentime, closedate, closetime, status) values (1, 'FY2570', 'งบประมาณประจำปี 2570', '25691001', '0800', '25700930', '1700', 1);
-insert into lib_acqrecunit (unitid, budgetid, unitcode, unitname, parentunit, unitstatus, unitlock) values (1, 1, 'U01', 'ห้องสมุดกลาง', '0', 1, '0'), (2, 1, 'U02', 'คณะวิทยาศาสตร์', '0', 1, '0');
+insert into lib_acqrecunit (unitid, budgetid, unitcode, unitname, parentunit, unitstatus, unitlock) values (1, 1, 'U01', 'ห้องสมุดกลาง', null, 1, '0'), (2, 1, 'U02', 'คณะวิทยาศาสตร์', '1', 1, '0');
 insert into lib_acqrecunitrole (officerid, unitid) values (1, 1);
 insert into lib_acqrectransac (acqtransacid, transacdate, transactime, unitid, actid, forecastcost, availableamount, actualcost, actualbalance, officerid, note) values (1, '25691001', '0800', 1, 1, 100000, 100000, 100000, 100000, 1, 'ตั้งงบประมาณ');
 insert into lib_acqrecaction (actid, action) values (1, 'รับงบประมาณ'), (2, 'ตัดงบประมาณ'), (3, 'โอนงบประมาณ'), (4, 'รับโอนงบประมาณ'), (5, 'ยกเลิกรายการ'), (6, 'กำลังจัดซื้อ'), (7, 'เพิ่มคิว'), (8, 'เพิ่มหนังสือใหม่'), (9, 'จัดซื้อ'), (10, 'ปรับยอด'), (11, 'ปิดงบประมาณ'), (12, 'ปิดงบประมาณ'), (13, 'ลบรายการจัดหา'), (14, 'คืนงบประมาณ');
@@ -255,13 +256,14 @@ insert into lib_pinform (formid, formname, projectpath) values (101, 'FrmQuotati
 insert into lib_pinlink (pinid, formid, icon, defaultparameter) values (101, 101, 'Acquisition100', ''), (102, 102, 'Acquisition100', ''), (103, 103, 'Acquisition100', ''), (104, 104, 'Acquisition100', ''), (105, 105, 'Acquisition100', '');
 insert into lib_pinrole (officerid, pinid, pinorder, title) values (1, 101, 101, 'ใบเสนอราคา'), (1, 102, 102, 'จัดซื้อเงินสด'), (1, 103, 103, 'สัปดาห์หนังสือ'), (1, 104, 104, 'ประวัติการเสนอแนะ'), (1, 105, 105, 'แจ้งผู้ใช้');
 
--- Patrons who suggest titles (member id = user id, as the gift list joins them), and the patron
--- account of the officer admin (member 1), where the officer's location is read.
+-- Patrons who suggest titles (member id = user id, as the gift list and the selection's copies
+-- join them), and the patron account of the officer admin (member 1, user 1), where the officer's
+-- location is read and whom a title the officer adds names as its suggester.
 insert into lib_ptmember (memberid, prefixid, fnamethai, lnamethai, fnameeng, lnameeng, email, mobile) values (2001, 1, 'วิชัย', 'สอนดี', 'Wichai', 'Sondee', 'wichai@elverix.local', '0820000001'), (2002, 1, 'มาลี', 'ใฝ่รู้', 'Malee', 'Fairu', 'malee@elverix.local', '0820000002');
 insert into lib_ptuser (userid, memberid, barcode, usercode, pttypeid, locationid, userstatus, locked, priority, startdate, expiredate, currentdeposit, ddlocationid)
   select 2001, 2001, 'P2001', 'P2001', 1, 1, 1, 0, 0, '25600101', '25991231', 0, 0 from dual
   union all select 2002, 2002, 'P2002', 'P2002', 1, 1, 1, 0, 0, '25600101', '25991231', 0, 0 from dual
-  union all select 2000, 1, 'S0001', 'S0001', 1, 1, 1, 0, 0, '25600101', '25991231', 0, 0 from dual;
+  union all select 1, 1, 'S0001', 'S0001', 1, 1, 1, 0, 0, '25600101', '25991231', 0, 0 from dual;
 -- They are staff: the mail that tells suggesters of their titles' step reads the e-mail of an employee.
 insert into lib_ptemployee (userid) values (2001), (2002);
 insert into lib_acqlocationresp (locationid, officerid) values (1, 1);

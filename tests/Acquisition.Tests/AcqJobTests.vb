@@ -122,13 +122,11 @@ Public Class AcqJobTests
         Dim acqbibid = SendSuggestion(sgid)
         SelectForOrder(acqbibid)
         Dim form = Open("waitorder")
-        ' The vendor the title is ordered from (a quotation's chosen vendor in the program).
-        db.Execute("update lib_acqitem set vdid = 1 where acqbibid = :b", New SQLParam(":b", acqbibid))
         ' Approval document for the title's budget unit.
         Dim apv = Field(Of UserControl)(form, "ucAPVResource")
         Choose(Field(Of DataGridView)(apv, "dgvList"), "upid", Scalar("select max(upid) from lib_acqitem where acqbibid = :b", New SQLParam(":b", acqbibid)))
         Dim asked = Run("Yes", Sub() Session.Raise(apv, "CreateDocument", Nothing, EventArgs.Empty))
-        Assert.True(Scalar("select count(*) from lib_acqitem where acqbibid = :b and processid = 302 and vdid = 1", New SQLParam(":b", acqbibid)) <> "0", String.Join(" | ", asked))
+        Assert.True(Scalar("select count(*) from lib_acqitem where acqbibid = :b and processid = 302 and vdid = 2", New SQLParam(":b", acqbibid)) <> "0", String.Join(" | ", asked))
         Assert.Contains("FrmShowDocument", asked)
         ' Approval: the approver approves every title of the document.
         Dim tabs = Field(Of TabControl)(form, "tabApprove")
@@ -145,7 +143,8 @@ Public Class AcqJobTests
         Assert.True(asked.Count = 0, String.Join(" | ", asked))
         Dim po = Field(Of UserControl)(form, "ucPO")
         Dim vendors = Field(Of DataGridView)(po, "dgvPO")
-        Choose(vendors, "Colvdid1", "1")
+        ' Create PO gave the copies their title's publisher (2) as the vendor the order goes to.
+        Choose(vendors, "Colvdid1", "2")
         Session.Raise(po, "dgvPO_SelectionChanged", vendors, EventArgs.Empty)
         asked = Run("Yes", Sub() Session.Raise(po, "btnCreatePO_Click", Nothing, EventArgs.Empty))
         Assert.True(Scalar("select count(*) from lib_acqitem where acqbibid = :b and processid = 601", New SQLParam(":b", acqbibid)) <> "0", String.Join(" | ", asked))
@@ -160,15 +159,18 @@ Public Class AcqJobTests
         Dim grid = Field(Of DataGridView)(recp, "DgvReceipt")
         Dim asked = Run("OK", Sub() Session.Raise(recp, "btnAdd_Click", Nothing, EventArgs.Empty))
         ' The vendor's ordered copies.
-        Global.Acquisition.ComboValue.SelectValue(Field(Of ComboBox)(recp, "cmbVendor"), 1)
+        Global.Acquisition.ComboValue.SelectValue(Field(Of ComboBox)(recp, "cmbVendor"), 2)
         asked.AddRange(Run("OK", Sub() Session.Raise(recp, "cmbVendor_SelectionChangeCommitted", Nothing, EventArgs.Empty)))
         Tick(grid, "Colacqbibid", acqbibid)
         asked.AddRange(Run("OK", Sub() Session.Raise(recp, "btnAdd_Click", Nothing, EventArgs.Empty)))
         Field(Of TextBox)(recp, "txtReceiptNo").Text = receiptNo
         Field(Of TextBox)(recp, "txtINVCode").Text = "INV-" & receiptNo
-        ' No extra costs: the dialog that asks for them is cancelled.
-        Dim noExtra = New Dictionary(Of String, Action(Of Form)) From {{"DlgAddReceipt", Sub(d) d.DialogResult = DialogResult.Cancel}}
-        asked.AddRange(Run("Yes", Sub() Session.Raise(recp, "btnAdd_Click", Nothing, EventArgs.Empty), noExtra))
+        ' A delivery cost of 50 on the receipt, shared over the copies received.
+        Dim extra = New Dictionary(Of String, Action(Of Form)) From {{"DlgAddReceipt", Sub(d)
+                                                                                          Field(Of TextBox)(d, "txtTotalMoney").Text = "50"
+                                                                                          Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                                                                      End Sub}}
+        asked.AddRange(Run("Yes", Sub() Session.Raise(recp, "btnAdd_Click", Nothing, EventArgs.Empty), extra))
         form.Close()
         Return asked
     End Function
@@ -177,7 +179,8 @@ Public Class AcqJobTests
     Public Sub A01_DashboardCountsTheWaitingTasksAndOpensTheirScreens()
         Dim dash = DirectCast(Open("dashboard"), BelsaVik.ItfDash)
         Dim tasks = dash.getTaskList
-        Assert.Equal(Scalar("select count(*) from lib_acqsuggestion where sgstatus = 0"), tasks(0).Amount)
+        ' The suggestions waiting for consideration, which the suggestion screen lists.
+        Assert.Equal(Scalar("select count(*) from lib_acqsuggestion where sgstatus = 1"), tasks(0).Amount)
         Session.Answering("OK", Sub() dash.CallForm(4))
         Assert.Equal("FrmQuotation", BelsaVik.PublicVar.MainForm.ActiveMdiChild.GetType.Name)
         BelsaVik.PublicVar.MainForm.ActiveMdiChild.Close()
@@ -187,6 +190,10 @@ Public Class AcqJobTests
     Public Sub A02_OfficerGrantedEveryBudgetUnit()
         Dim form = Open("SetUnitRole")
         Assert.Equal("1", CStr(Field(Of DataGridView)(form, "dgvParthon").CurrentRow.Cells("ColParID").Value))
+        ' The unit the seed grants him shows ticked (as a Boolean, which Mono draws), the other not.
+        Dim ticks = Field(Of DataGridView)(form, "dgvBudgetUnit").Rows.Cast(Of DataGridViewRow).ToDictionary(Function(r) CStr(r.Cells("ColUnitID").Value), Function(r) r.Cells("ColckUnit").Value)
+        Assert.Equal(True, ticks("1"))
+        Assert.Equal(False, ticks("2"))
         Field(Of CheckBox)(form, "cbAll").Checked = True
         Dim asked = Run("Yes", Sub() Session.Raise(form, "btSave_Click", Nothing, EventArgs.Empty))
         Assert.True(Scalar("select count(*) from lib_acqrecunitrole where officerid = 1") = "2", String.Join(" | ", asked))
@@ -337,7 +344,7 @@ Public Class AcqJobTests
         Dim balance = CDec(Scalar("select balancetemp from lib_acqunitpolicy where upid = 1"))
         Dim acqbibid = OrderTitle("5")
         Assert.Equal(balance - 3 * 420D, CDec(Scalar("select balancetemp from lib_acqunitpolicy where upid = 1")))
-        Assert.Equal("3", Scalar("select count(*) from lib_acqitem i join lib_acqorderitem o on i.acqitemid = o.acqitemid join lib_acqorder r on o.orderid = r.orderid where i.acqbibid = :b and i.processid = 601 and r.vdid = 1", New SQLParam(":b", acqbibid)))
+        Assert.Equal("3", Scalar("select count(*) from lib_acqitem i join lib_acqorderitem o on i.acqitemid = o.acqitemid join lib_acqorder r on o.orderid = r.orderid where i.acqbibid = :b and i.processid = 601 and r.vdid = 2", New SQLParam(":b", acqbibid)))
     End Sub
 
     <Fact>
@@ -377,6 +384,9 @@ Public Class AcqJobTests
         ' The copy's invoice price (shown as 2,400.00) is recorded and charged to the budget.
         Assert.Equal("2400", Scalar("select e.price from lib_acqexamine e join lib_acqitem i on e.acqitemid = i.acqitemid where i.acqbibid = :b", New SQLParam(":b", acqbibid)))
         Assert.Equal("-2400", Scalar("select realamount from lib_acqtransaction where tstypeid = 10 and acqitemid in (select acqitemid from lib_acqitem where acqbibid = :b)", New SQLParam(":b", acqbibid)))
+        ' The delivery cost is charged too (it failed on the copies' list, which only a later
+        ' inspection filled).
+        Assert.True(Scalar("select count(*) from lib_acqtransaction where tstypeid in (16, 17) and acqtstdocno = 'RC001'") = "2", String.Join(" | ", asked))
     End Sub
 
     <Fact>
@@ -428,6 +438,10 @@ Public Class AcqJobTests
         Dim asked = Run("Yes", Sub() Session.Raise(page, "btnCashReq_Click", Nothing, EventArgs.Empty), fill)
         Assert.Contains("โปรดระบุเลขที่ใบเสร็จ", asked)
         Assert.True(Scalar("select count(*) from lib_acqcashrequistionitem c join lib_acqitem i on c.acqitemid = i.acqitemid where i.acqbibid = :b", New SQLParam(":b", acqbibid)) = "1", String.Join(" | ", asked))
+        ' The requisition waits on its tab to be submitted.
+        Dim crtid = Scalar("select max(c.crtid) from lib_acqcashrequistionitem c join lib_acqitem i on c.acqitemid = i.acqitemid where i.acqbibid = :b", New SQLParam(":b", acqbibid))
+        Dim waiting = New Global.Acquisition.UcRequistion
+        Assert.Contains(crtid, Field(Of DataTable)(waiting, "ListRows").Rows.Cast(Of DataRow).Select(Function(r) r("crtid").ToString))
         form.Close()
     End Sub
 
@@ -446,8 +460,13 @@ Public Class AcqJobTests
                                                                                   End Sub}}
         Dim asked = Run("Yes", Sub() Session.Raise(page, "AddVendor", Nothing, EventArgs.Empty), fill)
         Assert.Contains("โปรดระบุชื่อ (ภาษาไทย)", asked)
+        Assert.DoesNotContain(asked, Function(m) m.Contains("Index was out of range"))
         Assert.True(Scalar("select count(*) from lib_acqvendor where vdcode = 'V0100' and vendorflag = 1") = "1", String.Join(" | ", asked))
         Assert.Contains(Field(Of DataGridView)(page, "dgvList").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("vdcode").Value) = "V0100")
+        ' An edit saved from the list keeps its history.
+        Field(Of DataTable)(page, "ListRows").Rows.Cast(Of DataRow).First(Function(r) r("vdcode").ToString = "V0100")("vdfax") = "02-000-1234"
+        Run("OK", Sub() Session.Raise(page, "Save", Nothing, EventArgs.Empty))
+        Assert.Equal("1", Scalar("select count(*) from lib_acqvendorhistory h join lib_acqvendor v on h.vdid = v.vdid where v.vdcode = 'V0100' and h.crtypeid = 2"))
         form.Close()
     End Sub
 
