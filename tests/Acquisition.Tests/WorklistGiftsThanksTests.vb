@@ -201,6 +201,7 @@ Public Class WorklistGiftsThanksTests
                                               If d.Visible Then d.Close()
                                           End Try
                                       End Sub
+        grid.CurrentCell = grid.Rows(0).Cells("ColTitle")
         asked = Run("OK", Sub() Session.Raise(form, "tsEdit_Click", Nothing, EventArgs.Empty), New Dictionary(Of String, Action(Of Form)) From {{"DlgCreateRecord", edit}})
         Assert.True(Scalar("select netprice from lib_acqrecord where title = 'เกษตรไทย'") = "250", String.Join(" | ", asked))
         grid.Rows(0).Cells("ColCheck").Value = "True"
