@@ -95,7 +95,7 @@ Public Class FrmBudgetResourceDialog
                 cmbBudgetSource.DataSource = dt
                 cmbBudgetSource.DisplayMember = dt.Columns("BGSOURCENAME").ToString
                 cmbBudgetSource.ValueMember = dt.Columns("BGSOURCEID").ToString
-                cmbBudgetSource.SelectedValue = "999"
+                cmbBudgetSource.SelectedValue = CDec(999)
 
             End If
         Catch ex As Exception

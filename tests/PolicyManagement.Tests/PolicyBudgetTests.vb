@@ -23,6 +23,18 @@ Partial Public Class PolicyJobTests
     End Sub
 
     <Fact>
+    Public Sub M18_TheMainBudgetAndItsSourceDialogsAskForWhatIsMissing()
+        Dim source As New PolicyManagement.FrmBudgetResourceDialog("add", "", "", "", "", "", "")
+        source.Show()
+        Assert.Equal({"กรุณาระบุแหล่งที่มาของงบประมาณ"}, Session.Answering("OK", Sub() Session.Find(Of Button)(source, "btnSave").PerformClick()))
+        source.Close()
+        Dim main As New PolicyManagement.FrmAddBudgetMain("2570", "1")
+        main.Show()
+        Assert.Equal({"กรุณาระบุผู้อนุมัติงบประมาณ"}, Session.Answering("OK", Sub() Session.Find(Of Button)(main, "btnSave").PerformClick()))
+        main.Close()
+    End Sub
+
+    <Fact>
     Public Sub M19_ABudgetIsTransferredOnceTransferIsAllowedAndAFileAttached()
         db.Execute("update lib_acqunitpolicy set transferflag=1 where upid=2")
         Dim before = Val(Scalar("select balance from lib_acqunitpolicy where upid=2")) - Val(Scalar("select balancetemp from lib_acqunitpolicy where upid=1"))
