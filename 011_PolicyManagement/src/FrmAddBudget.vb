@@ -127,7 +127,7 @@ Public Class FrmAddBudget
 
             Me.MainCode = dt.Rows.Item(0)("unitcode").ToString
 
-            Me.cmbLocation.SelectedValue = dt.Rows.Item(0)("rootparent").ToString
+            Me.cmbLocation.SelectedValue = CDec(dt.Rows.Item(0)("rootparent"))
             ' Only codes 1, 0 and 2 set a status text; any other value leaves the label as
             ' designed.
             If dt.Rows.Item(0)("STATUS").ToString = "1" Then Me.lblStatus.Text = getMessage("ใช้งาน")

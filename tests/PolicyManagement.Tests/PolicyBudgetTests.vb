@@ -35,6 +35,14 @@ Partial Public Class PolicyJobTests
     End Sub
 
     <Fact>
+    Public Sub M18_ASubBudgetStartsInItsParentsBranch()
+        Dim branch = CDec(Scalar("select rootparent from lib_acqunitpolicy where upid=1"))
+        Dim dialog As New PolicyManagement.FrmAddBudget("1", "2001", "1", 1, "1")
+        Assert.Equal(branch, Session.Find(Of ComboBox)(dialog, "cmbLocation").SelectedValue)
+        dialog.Close()
+    End Sub
+
+    <Fact>
     Public Sub M19_ABudgetIsTransferredOnceTransferIsAllowedAndAFileAttached()
         db.Execute("update lib_acqunitpolicy set transferflag=1 where upid=2")
         Dim before = Val(Scalar("select balance from lib_acqunitpolicy where upid=2")) - Val(Scalar("select balancetemp from lib_acqunitpolicy where upid=1"))
