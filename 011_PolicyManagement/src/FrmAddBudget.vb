@@ -436,13 +436,11 @@ Public Class FrmAddBudget
                         Comm.ExecuteNonQuery()
                         Comm.Parameters.Clear()
 
-                        ' These MAX reads run on the same connection and transaction, so the unit
+                        ' This MAX read runs on the same connection and transaction, so the unit
                         ' just inserted is already visible. Its ID becomes the UNITID of the
-                        ' policy row below. The policy and history rows are tied to the highest
-                        ' BUDGETID in the table.
-                        strSQL = "SELECT MAX(BUDGETID) FROM LIB_ACQBUDGET"
-                        Comm.CommandText = strSQL
-                        MaxBudgetID = Comm.ExecuteScalar
+                        ' policy row below. The policy and history rows belong to the parent's
+                        ' budget.
+                        MaxBudgetID = sMainBudgetID
 
                         strSQL = "select max(unitid) from lib_acqunit"
                         Comm.CommandText = strSQL
