@@ -177,6 +177,7 @@ Partial Class FrmPOZ39
         resources.ApplyResources(Me.tstPageNo, "tstPageNo")
         Me.tstPageNo.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
         Me.tstPageNo.Name = "tstPageNo"
+        Me.tstPageNo.Control.MinimumSize = New System.Drawing.Size(Me.tstPageNo.Width, 0) 'Mono sizes a tool-strip text box by its text, not by its Size
         '
         'tsbPrev
         '
