@@ -59,6 +59,8 @@ Public Class UcCompare
                                                         .Rows(I).Item("acqbibid").ToString})
                     Next
                 End With
+                ' Mono raises no SelectionChanged for the first row added, so its vendors are loaded here.
+                dgvCompareResource_SelectionChanged(Nothing, EventArgs.Empty)
             End If
 
         Catch ex As Exception
