@@ -116,6 +116,7 @@ Public Class AcqPage
                 If col.DataPropertyName <> "" AndAlso Not ListRows.Columns.Contains(col.DataPropertyName) Then ListRows.Columns.Add(col.DataPropertyName)
             Next
             dgvList.DataSource = ListRows
+            Fit(dgvList)
             grbList.Text = String.Format("{0} ({1})", BelsaVik.MessageLanguage.getMessage(Me.GetType, listTitle), ListRows.Rows.Count)
             ShowDetail()
         Catch ex As Exception
@@ -135,6 +136,17 @@ Public Class AcqPage
             Next
         End If
         dgvDetail.DataSource = dt
+        Fit(dgvDetail)
+    End Sub
+
+    ''' <summary>
+    ''' Fits the columns to the rows just shown: Mono fits them once, to the rows the grid first had,
+    ''' and a page reloaded after a dialog cut its new rows' text off.
+    ''' </summary>
+    Private Shared Sub Fit(ByVal grid As DataGridView)
+        For Each col As DataGridViewColumn In grid.Columns
+            If col.AutoSizeMode <> DataGridViewAutoSizeColumnMode.None Then grid.AutoResizeColumn(col.Index, DataGridViewAutoSizeColumnMode.DisplayedCells)
+        Next
     End Sub
 
     ''' <summary>

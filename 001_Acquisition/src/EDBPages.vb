@@ -28,8 +28,8 @@ Public MustInherit Class EDBPage
         Return docname & If(LocalSettings.Default.SysCulture.ToString = "en", "-EN", "-TH")
     End Function
 
-    Protected Sub PrintDocument(ByVal type As String, ByVal id As String, ByVal doc As FrmShowDocument.Doc)
-        Dim dt As DataTable = New AcqDocumentClass().GetDocument(type, Lang(type), True, id, "", 0, "", acqSort.Defaultvalue)
+    Protected Sub PrintDocument(ByVal type As String, ByVal id As String, ByVal doc As FrmShowDocument.Doc, Optional ByVal template As String = Nothing)
+        Dim dt As DataTable = New AcqDocumentClass().GetDocument(type, Lang(If(template, type)), True, id, "", 0, "", acqSort.Defaultvalue)
         Dim frm As New FrmShowDocument(dt, doc)
         frm.ShowDialog()
     End Sub
@@ -243,12 +243,12 @@ Public Class UcEDBApvOrderDoc
         MyBase.New(title)
         Me.status = status
         Me.isapv = isapv
-        Columns(dgvList, "edbornumber|Document no.", "edbororderdate|Date", "approver|Approver", "unitname|Budget unit")
+        Columns(dgvList, "edbornumber|Document no.", "edbordocdate|Date", "approver|Approver", "unitname|Budget unit")
         Columns(dgvDetail, "edbtitle|E-database", "vendor|Vendor", "edbprice$|Price", "usersuggest|Suggested by")
     End Sub
 
     Protected Overrides Function QueryList(ByVal keyword As String) As DataTable
-        Return Filter(Distinct(objEdb.QueryEDBApprove(status, "", "", "", "9999", isapv), "edborid", "edbornumber", "edbororderdate", "approver", "unitname"), keyword, "edbornumber", "approver")
+        Return Filter(Distinct(objEdb.QueryEDBApprove(status, "", "", "", "9999", isapv), "edborid", "edbornumber", "edbordocdate", "approver", "unitname"), keyword, "edbornumber", "approver")
     End Function
 
     Protected Overrides Function QueryDetail(ByVal row As DataRow) As DataTable
@@ -323,12 +323,17 @@ Public Class UcEDBReceipt
         End If
         If Not Confirm("ยืนยันการตรวจรับหรือไม่") Then Exit Sub
         Dim excno As String = objEdb.Gen_EDBINVOICEID()
+        ' The number is kept where Gen_EDBINVOICEID reads the last one, so the next receipt gets the next.
+        SetStatus("insert into lib_acqedbinvoice(edbinvid) values(:no)", New SQLParam(":no", excno))
+        ' The receipt date, the default examination team and the price, which the receipt document prints.
+        Dim team As String = New DbExecute().GetResult("select excteamid from lib_acqexaminteam where defaultflag=1 and useflag=1")
         For Each r As DataRow In rows
             Dim renewed As Boolean = r("edbstatus").ToString = "224"
-            SetStatus("insert into lib_acqedbexamine(edbexcno, edbid, status) values(:no, :id, 1)", New SQLParam(":no", excno), New SQLParam(":id", r("edbid").ToString))
+            SetStatus("insert into lib_acqedbexamine(edbexcno, edbid, status, edbexcdate, excteamid, price) values(:no, :id, 1, :excdate, :team, :price)", New SQLParam(":no", excno), New SQLParam(":id", r("edbid").ToString),
+                      New SQLParam(":excdate", BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True)), New SQLParam(":team", team), New SQLParam(":price", r("edbprice").ToString))
             SetStatus("update lib_acqedb set edbexamineflag = 1, edbstatus = " & If(renewed, "225", "215") & " where edbid = :id", New SQLParam(":id", r("edbid").ToString))
         Next
-        PrintDocument("edbexamine", excno, FrmShowDocument.Doc.edbexamine)
+        PrintDocument("edbreceipt", excno, FrmShowDocument.Doc.edbexamine, "edbexamine")
         Reload()
     End Sub
 End Class
@@ -342,7 +347,7 @@ Public Class UcEDBReceiptHistory
     Public Sub New()
         MyBase.New("ประวัติการตรวจรับฐานข้อมูล")
         Columns(dgvList, "edbexcno|Receipt no.", "edbtitle|E-database", "vendor|Vendor")
-        AddButton("พิมพ์", My.Resources.Print24x24, Sub() If Current IsNot Nothing Then PrintDocument("edbexamine", Current("edbexcno").ToString, FrmShowDocument.Doc.edbexamine))
+        AddButton("พิมพ์", My.Resources.Print24x24, Sub() If Current IsNot Nothing Then PrintDocument("edbreceipt", Current("edbexcno").ToString, FrmShowDocument.Doc.edbexamine, "edbexamine"))
         Refresh()
     End Sub
 
@@ -430,12 +435,12 @@ Public Class UcEDBRenewalAPV
         MyBase.New(title)
         Me.status = status
         Me.isapv = isapv
-        Columns(dgvList, "edbrnnumber|Document no.", "edbrnorderdate|Date", "approver|Approver")
+        Columns(dgvList, "edbrnnumber|Document no.", "edbrndocdate|Date", "approver|Approver")
         Columns(dgvDetail, "edbtitle|E-database", "usersuggest|Suggested by")
     End Sub
 
     Protected Overrides Function QueryList(ByVal keyword As String) As DataTable
-        Return Filter(Distinct(objEdb.QueryEDBRenewalApprove(status, "", "", "", "9999", "9999", "", isapv), "edbrnid", "edbrnnumber", "edbrnorderdate", "approver"), keyword, "edbrnnumber", "approver")
+        Return Filter(Distinct(objEdb.QueryEDBRenewalApprove(status, "", "", "", "9999", "9999", "", isapv), "edbrnid", "edbrnnumber", "edbrndocdate", "approver"), keyword, "edbrnnumber", "approver")
     End Function
 
     Protected Overrides Function QueryDetail(ByVal row As DataRow) As DataTable
@@ -473,7 +478,7 @@ Public Class UcEDBVendorRenewalDoc
         If Current Is Nothing OrElse Not Confirm("ยืนยันการสั่งซื้อต่ออายุหรือไม่") Then Exit Sub
         Dim id As String = Current("edbrnid").ToString
         SetStatus("update lib_acqedbrenewal set edbrnstatus = 224 where edbrnid = :id and edbrnstatus = 223", New SQLParam(":id", id))
-        SetStatus("update lib_acqedb set edbstatus = 224, edbexamineflag = 0 where edbrnid = :id and edbstatus = 223", New SQLParam(":id", id))
+        SetStatus("update lib_acqedb set edbstatus = 224, edbpurchaseflag = 1, edbexamineflag = 0 where edbrnid = :id and edbstatus = 223", New SQLParam(":id", id))
         Reload()
     End Sub
 End Class
