@@ -193,6 +193,7 @@ Public Class WorklistGiftsThanksTests
         Dim grid = Field(Of DataGridView)(form, "dgvProcurement")
         Assert.Equal("เกษตรไทย", CStr(grid.Rows(0).Cells("ColTitle").Value))
         ' Saved with no location ("<-All Location->"), the record is edited: its net price changes.
+        grid.CurrentCell = grid.Rows(0).Cells("ColTitle")
         Dim edit As Action(Of Form) = Sub(d)
                                           Try
                                               Session.Find(Of TextBox)(d, "tbxnetprice").Text = "250"
