@@ -229,6 +229,16 @@ Public Class QuotationBookFairEDBTests
         asked.AddRange(Run("Yes", Sub() Click(letters, "ยืนยันการสั่งซื้อ")))
         Assert.True(Scalar(renewed) = "224", String.Join(" | ", asked))
         renew.Close()
+        ' The renewal received on a receipt of its own number is in use again.
+        receipt = Open("edb-receipt")
+        toReceive = Page(receipt, "TabControl1", 0)
+        Tick(toReceive, "edbtitle", "ฐานข้อมูลวารสารวิทยาศาสตร์")
+        asked = Run("Yes", Sub() Click(toReceive, "ตรวจรับ"))
+        receipt.Close()
+        Assert.True(Scalar("select count(distinct edbexcno) from lib_acqedbexamine") = "2", String.Join(" | ", asked))
+        use = Open("edb")
+        Assert.Equal({"ฐานข้อมูลวารสารวิทยาศาสตร์"}, Field(Of DataGridView)(Page(use, "TabControl1", 0), "dgvList").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("edbtitle").Value)).ToArray)
+        use.Close()
     End Sub
 
     ''' <summary>Types a vendor's quotation into the response page and saves it; returns the messages.</summary>
