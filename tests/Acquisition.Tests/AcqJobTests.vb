@@ -239,7 +239,8 @@ Public Class AcqJobTests
         Dim form = Open("vendorreport")
         Dim asked = Run("OK", Sub() Session.Raise(form, "btnSearch_Click", Nothing, EventArgs.Empty))
         Dim grid = Field(Of DataGridView)(form, "dgvSuggestion")
-        Assert.True(grid.Rows.Cast(Of DataGridViewRow).Any(Function(r) r.Cells.Cast(Of DataGridViewCell).Any(Function(c) CStr(c.FormattedValue) = "บริษัท ศูนย์หนังสือ จำกัด")), String.Join(" | ", asked) & grid.Rows.Count)
+        ' The title was ordered from its publisher, vendor 2.
+        Assert.True(grid.Rows.Cast(Of DataGridViewRow).Any(Function(r) r.Cells.Cast(Of DataGridViewCell).Any(Function(c) CStr(c.FormattedValue) = "สำนักพิมพ์มหาวิทยาลัย")), String.Join(" | ", asked) & grid.Rows.Count)
         form.Close()
     End Sub
 
