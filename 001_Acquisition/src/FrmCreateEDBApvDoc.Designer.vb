@@ -82,7 +82,7 @@ Partial Class FrmCreateEDBApvDoc
         'TableLayoutPanel1
         '
         resources.ApplyResources(Me.TableLayoutPanel1, "TableLayoutPanel1")
-        Me.TableLayoutPanel1.Controls.Add(Me.cmbVendor, 0, 3)
+        Me.TableLayoutPanel1.Controls.Add(Me.cmbVendor, 1, 3)
         Me.TableLayoutPanel1.Controls.Add(Me.lblDate, 0, 2)
         Me.TableLayoutPanel1.Controls.Add(Me.lblCashID, 0, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.txtID, 1, 0)
