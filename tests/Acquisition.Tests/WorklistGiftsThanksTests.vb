@@ -193,6 +193,7 @@ Public Class WorklistGiftsThanksTests
         Dim grid = Field(Of DataGridView)(form, "dgvProcurement")
         Assert.Equal("เกษตรไทย", CStr(grid.Rows(0).Cells("ColTitle").Value))
         ' Saved with no location ("<-All Location->"), the record is edited: its net price changes.
+        grid.CurrentCell = grid.Rows(0).Cells("ColTitle")
         Dim edit As Action(Of Form) = Sub(d)
                                           Try
                                               Session.Find(Of TextBox)(d, "tbxnetprice").Text = "250"
@@ -201,7 +202,6 @@ Public Class WorklistGiftsThanksTests
                                               If d.Visible Then d.Close()
                                           End Try
                                       End Sub
-        grid.CurrentCell = grid.Rows(0).Cells("ColTitle")
         asked = Run("OK", Sub() Session.Raise(form, "tsEdit_Click", Nothing, EventArgs.Empty), New Dictionary(Of String, Action(Of Form)) From {{"DlgCreateRecord", edit}})
         Assert.True(Scalar("select netprice from lib_acqrecord where title = 'เกษตรไทย'") = "250", String.Join(" | ", asked))
         grid.Rows(0).Cells("ColCheck").Value = "True"
