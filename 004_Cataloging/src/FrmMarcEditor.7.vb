@@ -346,7 +346,8 @@ Partial Public Class FrmMarcEditor
         ' A field holds data once it has more than a subfield code, as worksheet2Marc writes it.
         Dim filled As List(Of String) = (From r As DataGridViewRow In dgvWorkSheet.Rows Let d = CStr(r.Cells(ColData.Name).Value)
                                          Where d <> "" AndAlso Not (d.StartsWith(LibConfig.SubfieldCode) AndAlso d.Length < 3) Select CStr(r.Cells(ColTag.Name).Value)).ToList
-        Dim missing As List(Of String) = If(requireTags, New List(Of String)).Where(Function(t) Not filled.Contains(t)).ToList
+        ' updateCompleteData writes the bib id field itself, which a copied record's worksheet leaves empty.
+        Dim missing As List(Of String) = If(requireTags, New List(Of String)).Where(Function(t) t <> LibConfig.LocalTagID AndAlso Not filled.Contains(t)).ToList
         If missing.Count > 0 Then
             errs.Add(getMessage("ไม่พบข้อมูลในเขตข้อมูล {0}", String.Join(", ", missing)))
         Else
