@@ -382,6 +382,8 @@ Partial Public NotInheritable Class FrmNewOffline
         If txtBibID.Text = "b########" AndAlso Me.dgvWorkSheet.Rows.Count > 0 Then
             If MessageBox.Show("คุณต้องการสร้างระเบียนใหม่แทนที่ระเบียนปัจจุบัน ใช่หรือไม่", "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
         End If
+        ' The new record takes a new ID when it is saved, as after Delete; the saved one keeps its file.
+        txtBibID.Text = "b########"
         ' The menu item's Tag holds the template number.
         getInitialTemplate(CInt(e.ClickedItem.Tag))
         loadTemplate()
