@@ -626,6 +626,8 @@ Public NotInheritable Class FrmImpOffline
     End Sub
 
     Private Sub tsbImport_Click(sender As Object, e As EventArgs) Handles tsbImport.Click
+        ' The tick just clicked is still being edited: it counts once committed.
+        dgvOffline.EndEdit()
         ' Rows already shown in green, meaning imported, are skipped so they are not imported
         ' again before the list is reloaded.
         Dim rows = (From r As DataGridViewRow In dgvOffline.Rows
