@@ -10,7 +10,7 @@ Public Class Z3950SearchTests
     <Fact>
     Public Sub C04_SearchFindsTheIndexedRecord()
         Dim word As String = "w" & Guid.NewGuid.ToString("N").Substring(0, 9)
-        Dim bibid As String = AddBib("245|10|$aCopy " & word & " /")
+        Dim bibid As String = AddBib("008|  |670101s2567    th            000 0 tha d", "245|10|$aCopy " & word & " /")
         Assert.True(New BelsaVik.IndexZ39.Service().SpecificUpdate(bibid))
 
         Dim f As New Cataloging.FrmZSearch("Title", word)
@@ -26,5 +26,14 @@ Public Class Z3950SearchTests
         Assert.Equal(1, f.getResult.Count)
         Assert.Contains("Copy " & word, Text.Encoding.UTF8.GetString(f.getResult(0).Data))
         f.Close()
+        ' Opened as the Z client's Open does, the copy is saved as a new record
+        Dim editor As New Cataloging.FrmMarcEditor(BelsaVik.RecordSource.Zbib)
+        editor.getForm(f.getResult(0).Data, BelsaVik.OpenBibMode.Copy)
+        editor.Show()
+        Dim save = editor.GetType.GetMethod("mnuEditor_MenuSaveRecord", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Dim asked = Session.Answering("OK", Sub() save.Invoke(editor, Nothing))
+        Dim copy As String = CType(editor, BelsaVik.ItfMarcEditor).BibID
+        Assert.True(copy.StartsWith("b") AndAlso copy <> bibid, String.Join(" | ", asked))
+        editor.Close()
     End Sub
 End Class
