@@ -124,6 +124,7 @@ Public Class FrmCirWarningOverdue
             If path = "" OrElse Not IO.Directory.Exists(path) Then Exit Sub
         End If
         Dim dt = selectedRows()
+        If dt.Rows.Count = 0 Then Exit Sub
         Dim saved As Integer = 0
         For Each g In dt.AsEnumerable.GroupBy(Function(r) r("patroncode").ToString)
             Dim doc As New Cirdocument("WARNINGOVERDUE", g.CopyToDataTable)

@@ -518,6 +518,10 @@ Public Class CirJobTests
         Dim folder = LetterFolder("CIRWARNOVERDUE")
         Assert.Contains("PDF 1", Ask("OK", Sub() Raise(form, "tsbExportPDF_Click", Nothing, EventArgs.Empty)).Single)
         Assert.True(IO.File.Exists(IO.Path.Combine(folder, "P1001.pdf")))
+        For Each r As DataGridViewRow In grid.Rows
+            r.Cells("colCheck").Value = False
+        Next
+        Assert.Equal("กรุณาเลือกรายการ", Ask("OK", Sub() Raise(form, "tsbExportPDF_Click", Nothing, EventArgs.Empty)).Single)
         form.Close()
     End Sub
 
