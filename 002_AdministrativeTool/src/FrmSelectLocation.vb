@@ -35,8 +35,9 @@ Public Class FrmSelectLocation
             End With
         End If
 
-        ' Set after binding so the list opens on the caller's current location.
-        cboLocation.SelectedValue = currentlocation
+        ' Set after binding so the list opens on the caller's current location (Mono's ComboBox
+        ' compares SelectedValue with the NUMBER column's Decimal unconverted).
+        cboLocation.SelectedValue = CDec(currentlocation)
     End Sub
 
 
