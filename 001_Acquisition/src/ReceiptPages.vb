@@ -38,7 +38,7 @@ Public Class UcReceiptOrderHistory
     End Function
 
     Protected Overrides Function QueryDetail(ByVal row As DataRow) As DataTable
-        Return New DbExecute().GetRows("select bib.title || ' / ' || bib.author as itemtitle, bib.isbn, count(e.acqitemid) as qty, e.price, decode(e.status, 0, 'Y', 'N') as status" &
+        Return New DbExecute().GetRows("select bib.title || ' / ' || bib.author as itemtitle, bib.isbn, count(e.acqitemid) as qty, e.price, decode(e.status, 1, 'Y', 'N') as status" &
             " from lib_acqexamine e, lib_acqitem i, lib_acqbib bib where e.acqitemid = i.acqitemid and i.acqbibid = bib.acqbibid and e.excno = :excno and e.invid = :invid" &
             " group by bib.title, bib.author, bib.isbn, e.price, e.status", New SQLParam(":excno", row("excno").ToString), New SQLParam(":invid", row("invid").ToString))
     End Function

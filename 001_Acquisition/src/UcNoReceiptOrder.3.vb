@@ -63,7 +63,7 @@ Partial Public Class UcNoReceiptOrder
                         For Each it As String In ArrItemID
                             If RecepitQTY = 0 Then Continue For
                             If ReceiptCount <> RecepitQTY Then
-                                strSQL = "insert into lib_acqexamine(EXCDATE,EXCTIME,STATUS,INVID,ACQITEMID,NOTE,PRICE,EXCNO)"
+                                strSQL = "insert into lib_acqexamine(EXCDATE,EXCTIME,STATUS,INVID,ACQITEMID,NOTE,PRICE,EXCNO,EXCTEAMID)"
                                 strSQL &= " values("
                                 strSQL &= "'" & serverdate & "','" & servertime & "',1"
                                 strSQL &= "," & INVID & ""
@@ -71,7 +71,7 @@ Partial Public Class UcNoReceiptOrder
                                 strSQL &= ",''"
                                 strSQL &= ",:PRICE"
                                 strSQL &= ",'" & objClass.ReTextToInsert(txtReceiptNo.Text) & "'"
-                                strSQL &= ")"
+                                strSQL &= "," & ExaTeam & ")"
                                 cmd.CommandText = strSQL
                                 cmd.Parameters.Add(New OracleParameter("PRICE", CDbl(dgvRow.Cells("ColInvoicePrice1").Value.ToString)))
                                 cmd.ExecuteNonQuery()
@@ -84,7 +84,7 @@ Partial Public Class UcNoReceiptOrder
                                 ' The received copies, whose budget the cut detail shows after the save.
                                 rList.Add(it.ToString)
                             Else
-                                strSQL = "insert into lib_acqexamine(EXCDATE,EXCTIME,STATUS,INVID,ACQITEMID,NOTE,PRICE,EXCNO)"
+                                strSQL = "insert into lib_acqexamine(EXCDATE,EXCTIME,STATUS,INVID,ACQITEMID,NOTE,PRICE,EXCNO,EXCTEAMID)"
                                 strSQL &= " values("
                                 strSQL &= "'" & serverdate & "','" & servertime & "',0"
                                 strSQL &= "," & INVID & ""
@@ -92,7 +92,7 @@ Partial Public Class UcNoReceiptOrder
                                 strSQL &= ",''"
                                 strSQL &= ",:PRICE"
                                 strSQL &= ",'" & objClass.ReTextToInsert(txtReceiptNo.Text) & "'"
-                                strSQL &= ")"
+                                strSQL &= "," & ExaTeam & ")"
                                 cmd.CommandText = strSQL
                                 cmd.Parameters.Add(New OracleParameter("PRICE", CDbl(dgvRow.Cells("ColInvoicePrice1").Value.ToString)))
                                 cmd.ExecuteNonQuery()
@@ -332,6 +332,9 @@ Partial Public Class UcNoReceiptOrder
                     End If
 
 
+                Next
+                For Each drowIn As DataGridViewRow In dgvInteam.Rows
+                    ExecuteBound(cmd, "INSERT INTO LIB_ACQINTEAMHISTORY(EXCTEAMID,OFFICERID,POSITION,EXCNO,EXCDATE) values(" & ExaTeam & ",:officerid,:position,:excno,'" & serverdate & "')", drowIn.Cells("Colmemberid").Value.ToString, drowIn.Cells("Colpositionid").Value.ToString, txtReceiptNo.Text)
                 Next
                 trans.Commit()
                 db.CloseConn(Nothing)

@@ -388,6 +388,10 @@ Public Class AcqJobTests
         ' The delivery cost is charged too (it failed on the copies' list, which only a later
         ' inspection filled).
         Assert.True(Scalar("select count(*) from lib_acqtransaction where tstypeid in (16, 17) and acqtstdocno = 'RC001'") = "2", String.Join(" | ", asked))
+        ' The receipt prints from its history with the screen's inspection team.
+        Dim history = New Global.Acquisition.UcReceiptOrderHistory
+        Choose(Field(Of DataGridView)(history, "dgvList"), "excno", "RC001")
+        Assert.Equal({"FrmShowDocument", "FrmPrintDialog"}, Run("OK", Sub() Session.Raise(history, "PrintReceipt", Nothing, EventArgs.Empty)))
     End Sub
 
     <Fact>
