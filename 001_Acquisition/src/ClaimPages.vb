@@ -12,7 +12,7 @@ Public Class UcResourceClaim
     Public Sub New()
         MyBase.New("ใบสั่งซื้อที่เกินกำหนดส่ง")
         Columns(dgvList, "orderid|Order", "orderdate|Order date", "claimdate|Due date", "vdname|Vendor", "qty|Copies")
-        Columns(dgvDetail, "itemtitle|Title / author", "isbn|ISBN", "quantity|Copies", "netprice$|Net price")
+        Columns(dgvDetail, "itemtitle|Title / author", "isbn|ISBN", "qty|Copies", "netprice$|Net price")
         AddButton("จัดทำใบทวงถาม", My.Resources.Send_Mail24x24, AddressOf CreateClaim)
         Refresh()
     End Sub

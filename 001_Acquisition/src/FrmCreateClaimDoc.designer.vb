@@ -188,7 +188,7 @@ Partial Class FrmCreateClaimDoc
         Me.dgvSuggestion.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ColCheck, Me.ColItemNo, Me.Colacqbibid, Me.ColitemTitle, Me.ColISBN, Me.DataGridViewTextBoxColumn1, Me.ColYEAR, Me.ColEDITION, Me.ColPRICE, Me.Colquantity})
         resources.ApplyResources(Me.dgvSuggestion, "dgvSuggestion")
         Me.dgvSuggestion.Name = "dgvSuggestion"
-        Me.dgvSuggestion.ReadOnly = True
+        Me.dgvSuggestion.ReadOnly = False
         Me.dgvSuggestion.RowHeadersVisible = False
         Me.dgvSuggestion.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         '
@@ -196,7 +196,7 @@ Partial Class FrmCreateClaimDoc
         '
         resources.ApplyResources(Me.ColCheck, "ColCheck")
         Me.ColCheck.Name = "ColCheck"
-        Me.ColCheck.ReadOnly = True
+        Me.ColCheck.ReadOnly = False
         '
         'ColItemNo
         '

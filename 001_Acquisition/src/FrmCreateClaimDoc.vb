@@ -108,15 +108,16 @@ Public Class FrmCreateClaimDoc
 
 
     ''' <summary>
-    ''' This takes every grid row, not only checked ones, so every listed item goes on the claim.
+    ''' The ticked rows' titles go on the claim.
     ''' </summary>
     Private Sub Select_ACQBIBIDList()
         Dim row As DataGridViewRow
         Dim bibid As String
         List = New ArrayList
+        dgvSuggestion.EndEdit()
         For Each row In dgvSuggestion.Rows
             bibid = row.Cells("Colacqbibid").Value.ToString
-            List.Add(bibid)
+            If CBool(row.Cells("ColCheck").Value) Then List.Add(bibid)
         Next
         If List.Count = 0 Then
             Me.Cursor = Cursors.Default
@@ -215,9 +216,8 @@ Public Class FrmCreateClaimDoc
 
 #Region "Event"
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
-        If dgvSuggestion.Rows.Count = 0 Then Exit Sub
-
         Call Select_ACQBIBIDList()
+        If List.Count = 0 Then Exit Sub
 
         If MessageBox.Show(getMessage("ยืนยันการออกใบทวงหรือไม่"), "", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) <> Windows.Forms.DialogResult.Yes Then
             Exit Sub
@@ -247,6 +247,7 @@ Public Class FrmCreateClaimDoc
             Next
         Next
 
+        If ACQITEMList.Count = 0 Then Exit Sub
         itemList = ""
         For Each itemno In ACQITEMList
             itemList &= itemno.ToString & ","

@@ -78,6 +78,7 @@ Partial Public Class UcNoReceiptOrder
                                 cmd.Parameters.Clear()
                                 strSQL = "update lib_acqitem set"
                                 strSQL &= " PROCESSID=602"
+                                strSQL &= ",EXAMINEFLAG=2"
                                 strSQL &= " where acqitemid = " & it.ToString & ""
                                 cmd.CommandText = strSQL
                                 cmd.ExecuteNonQuery()
@@ -99,6 +100,7 @@ Partial Public Class UcNoReceiptOrder
                                 cmd.Parameters.Clear()
                                 strSQL = "update lib_acqitem set"
                                 strSQL &= " PROCESSID=603"
+                                strSQL &= ",EXAMINEFLAG=0"
                                 strSQL &= " where acqitemid = " & it.ToString & ""
                                 cmd.CommandText = strSQL
                                 cmd.ExecuteNonQuery()

@@ -209,7 +209,11 @@ Public Class AcqJobTests
         Dim form = Open("claim")
         Dim claims = Field(Of UserControl)(form, "ucResource")
         Choose(Field(Of DataGridView)(claims, "dgvList"), "orderid", orderid)
+        Dim editable = False
         Dim tickAll = New Dictionary(Of String, Action(Of Form)) From {{"FrmCreateClaimDoc", Sub(d)
+                                                                                               ' Nothing ticked, nothing is claimed; the tick box takes a click.
+                                                                                               Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                                                                               editable = Not Field(Of DataGridView)(d, "dgvSuggestion").Rows(0).Cells(0).ReadOnly
                                                                                                For Each r As DataGridViewRow In Field(Of DataGridView)(d, "dgvSuggestion").Rows
                                                                                                    r.Cells(0).Value = True
                                                                                                Next
@@ -218,6 +222,13 @@ Public Class AcqJobTests
                                                                                            End Sub}}
         Dim asked = Run("Yes", Sub() Session.Raise(claims, "CreateClaim", Nothing, EventArgs.Empty), tickAll)
         Assert.True(Scalar("select count(*) from lib_acqclaimitem c join lib_acqitem i on c.acqitemid = i.acqitemid where i.acqbibid = :b", New SQLParam(":b", acqbibid)) = "2", String.Join(" | ", asked))
+        Assert.True(editable AndAlso asked.Where(Function(m) m = "ยืนยันการออกใบทวงหรือไม่").Count = 1, String.Join(" | ", asked))
+        form.Close()
+        ' Its copies received, the order leaves the overdue list.
+        ReceiveTitle(acqbibid, "RC006")
+        form = Open("claim")
+        Dim listed = Field(Of DataGridView)(Field(Of UserControl)(form, "ucResource"), "dgvList").Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(DirectCast(r.DataBoundItem, DataRowView)("orderid")))
+        Assert.DoesNotContain(orderid, listed)
         form.Close()
     End Sub
 
