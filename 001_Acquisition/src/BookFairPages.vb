@@ -47,7 +47,7 @@ End Class
 
 ''' <summary>
 ''' The fair's orders whose copies are ordered (601) and not received: Receive records the chosen
-''' order's copies as received and inspected (lib_acqexamine, process 603).
+''' order's copies as received and inspected (lib_acqexamine, process 602).
 ''' </summary>
 Public Class UcBookfairReceipt
     Inherits UcOrderBookFairHistory
@@ -64,10 +64,10 @@ Public Class UcBookfairReceipt
         Dim orderid As Long = CLng(Current("orderid"))
         Dim db As New DbExecute
         Dim items As String = "select acqitemid from lib_acqorderitem where orderid = " & orderid
-        db.Execute("insert into lib_acqexamine(excdate, exctime, status, acqitemid, note, price, excno) select :d, :t, 0, i.acqitemid, '', nvl(i.netprice, i.price), :no" &
+        db.Execute("insert into lib_acqexamine(excdate, exctime, status, acqitemid, note, price, excno) select :d, :t, 1, i.acqitemid, '', nvl(i.netprice, i.price), :no" &
                    " from lib_acqitem i where i.processid = 601 and i.acqitemid in (" & items & ")",
                    New SQLParam(":d", BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True)), New SQLParam(":t", objClass.GetServerTime), New SQLParam(":no", Current("ordernumber").ToString))
-        db.Execute("update lib_acqitem set processid = 603, examineflag = 0 where processid = 601 and acqitemid in (" & items & ")")
+        db.Execute("update lib_acqitem set processid = 602, examineflag = 2 where processid = 601 and acqitemid in (" & items & ")")
         If db.GetError <> "" Then
             MessageBox.Show(db.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Else

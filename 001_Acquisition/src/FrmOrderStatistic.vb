@@ -166,7 +166,7 @@ Public Class FrmOrderStatistic
         Try
             Dim dt As New DataTable
             strSQL = " SELECT VDNAME,ACQTYPEDESC,sum(recpqty) as recpqty , sum(noqty) as noqty,sum(aprice*recpqty) as total"
-            strSQL &= " FROM (SELECT a.vdname,A.ACQTYPEDESC ,SUM(a.recpqty) AS recpqty,sum(b.noqty) as noqty, sum(a.price) as aprice"
+            strSQL &= " FROM (SELECT a.vdname,A.ACQTYPEDESC ,MAX(a.recpqty) AS recpqty,sum(b.noqty) as noqty, max(a.price) as aprice"
             strSQL &= " FROM (SELECT b.acqbibid,COUNT(i.acqitemid) AS recpqty,e.price"
             If LocalSettings.Default.SysCulture.ToString = "en" Then
                 strSQL &= ", NVL(v.VDNAMEENG,v.VDNAMETH)     AS vdname,NVL(t.ACQTYPEENG,t.ACQTYPEDESC) AS ACQTYPEDESC"

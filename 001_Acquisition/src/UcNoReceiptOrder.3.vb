@@ -62,7 +62,7 @@ Partial Public Class UcNoReceiptOrder
                         acqitemidlist = ItemID
                         For Each it As String In ArrItemID
                             If RecepitQTY = 0 Then Continue For
-                            If ReceiptCount <> RecepitQTY Then
+                            If ReceiptCount < RecepitQTY Then
                                 strSQL = "insert into lib_acqexamine(EXCDATE,EXCTIME,STATUS,INVID,ACQITEMID,NOTE,PRICE,EXCNO,EXCTEAMID)"
                                 strSQL &= " values("
                                 strSQL &= "'" & serverdate & "','" & servertime & "',1"
@@ -135,7 +135,7 @@ Partial Public Class UcNoReceiptOrder
                             End If
                             dr.Close()
                             If RecepitQTY = 0 Then Continue For
-                            If Tashow <> RecepitQTY Then
+                            If Tashow < RecepitQTY Then
                                 If dt_UPID.Rows.Count = 1 Then
                                     If dt_UPID.Rows.Count > 0 Then
                                         Dim upid As String = dt_UPID.Rows(0).Item("upid").ToString()

@@ -152,8 +152,8 @@ Public Class AcqJobTests
         Return acqbibid
     End Function
 
-    ''' <summary>Receives every ordered copy of the title on one receipt (A14); returns the messages.</summary>
-    Private Function ReceiveTitle(acqbibid As String, receiptNo As String) As List(Of String)
+    ''' <summary>Receives the ordered copies of the title (all, or copies) on one receipt (A14); returns the messages.</summary>
+    Private Function ReceiveTitle(acqbibid As String, receiptNo As String, Optional copies As String = Nothing) As List(Of String)
         Dim form = Open("receipt")
         Dim recp = Field(Of UserControl)(form, "recp1")
         Dim grid = Field(Of DataGridView)(recp, "DgvReceipt")
@@ -162,6 +162,7 @@ Public Class AcqJobTests
         Global.Acquisition.ComboValue.SelectValue(Field(Of ComboBox)(recp, "cmbVendor"), 2)
         asked.AddRange(Run("OK", Sub() Session.Raise(recp, "cmbVendor_SelectionChangeCommitted", Nothing, EventArgs.Empty)))
         Tick(grid, "Colacqbibid", acqbibid)
+        If copies IsNot Nothing Then grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Colacqbibid").Value) = acqbibid).Cells("ColrecpQty").Value = copies
         asked.AddRange(Run("OK", Sub() Session.Raise(recp, "btnAdd_Click", Nothing, EventArgs.Empty)))
         Field(Of TextBox)(recp, "txtReceiptNo").Text = receiptNo
         Field(Of TextBox)(recp, "txtINVCode").Text = "INV-" & receiptNo
@@ -246,12 +247,19 @@ Public Class AcqJobTests
 
     <Fact>
     Public Sub A23_VendorStatisticsCountTheReceivedCopies()
-        ReceiveTitle(OrderTitle("6"), "RC003")
+        ' Three copies ordered, one received: one copy is charged, each copy counts once.
+        db.Execute("update lib_acqsuggestion set sgquantity = 3 where sgid = 6")
+        Dim acqbibid = OrderTitle("6")
+        ReceiveTitle(acqbibid, "RC003", "1")
+        Assert.Equal("1", Scalar("select count(*) from lib_acqitem where acqbibid = :b and processid = 602", New SQLParam(":b", acqbibid)))
         Dim form = Open("vendorreport")
         Dim asked = Run("OK", Sub() Session.Raise(form, "btnSearch_Click", Nothing, EventArgs.Empty))
         Dim grid = Field(Of DataGridView)(form, "dgvSuggestion")
         ' The title was ordered from its publisher, vendor 2.
-        Assert.True(grid.Rows.Cast(Of DataGridViewRow).Any(Function(r) r.Cells.Cast(Of DataGridViewCell).Any(Function(c) CStr(c.FormattedValue) = "สำนักพิมพ์มหาวิทยาลัย")), String.Join(" | ", asked) & grid.Rows.Count)
+        Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColVDNAME").Value) = "สำนักพิมพ์มหาวิทยาลัย" AndAlso CStr(r.Cells("ColAcqType").Value) = "สั่งซื้อ")
+        Dim examined = "select count(*) from lib_acqexamine e join lib_acqitem i on e.acqitemid = i.acqitemid where i.vdid = 2 and i.acqtypeid = 4 and i.locationid = " & BelsaVik.Library.LibConfig.LocationID
+        Assert.Equal(Scalar(examined), CStr(row.Cells("ColQty").Value))
+        Assert.Equal(Scalar(examined & " and e.status = 0"), CStr(row.Cells("ColNoRecpQty").Value))
         form.Close()
     End Sub
 

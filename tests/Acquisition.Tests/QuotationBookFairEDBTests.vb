@@ -400,7 +400,7 @@ Public Class QuotationBookFairEDBTests
         Dim waiting = Field(Of DataGridView)(receipt, "dgvList")
         waiting.CurrentCell = waiting.Rows(0).Cells("ordernumber")
         asked = Run("Yes", Sub() Click(receipt, "ตรวจรับ"))
-        Assert.True(Scalar("select count(*) from lib_acqitem i join lib_acqexamine e on e.acqitemid = i.acqitemid where i.processid = 603 and i.acqbibid = " & acqbibid) = "2", String.Join(" | ", asked))
+        Assert.True(Scalar("select count(*) from lib_acqitem i join lib_acqexamine e on e.acqitemid = i.acqitemid where e.status = 1 and i.processid = 602 and i.acqbibid = " & acqbibid) = "2", String.Join(" | ", asked))
         form.Close()
     End Sub
 End Class
