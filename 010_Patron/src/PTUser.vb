@@ -455,10 +455,10 @@ Public Class PTUser
         Dim s As New DataTable
         Try
             Dim param As New List(Of SQLParam)
-            StrSQL = " Select u.officerid,u.username, f.prefixabbnamethai , m.fnamethai, m.lnamethai, m.fnameeng, m.lnameeng "
-            StrSQL &= " FROM lib_ptofficer u ,  lib_ptmember m "
+            StrSQL = " Select distinct o.officerid,o.username, f.prefixabbnamethai , m.fnamethai, m.lnamethai, m.fnameeng, m.lnameeng "
+            StrSQL &= " FROM lib_ptofficer o ,  lib_ptmember m left join lib_ptuser u On m.memberid = u.memberid "
             StrSQL &= " left join lib_prefix f On m.prefixid = f.prefixid "
-            StrSQL &= " WHERE u.memberid = m.memberid "
+            StrSQL &= " WHERE o.memberid = m.memberid "
             StrSQL &= " And " & GetSearhCondition(Key, val1, val2, param)
             Dim db As DbExecute = New DbExecute
             s = db.GetRows(StrSQL, param.ToArray)

@@ -91,6 +91,21 @@ Public Class PatronJobTests
     End Sub
 
     <Fact>
+    Public Sub AnOfficerIsFoundByHisMemberCode()
+        Dim officer As String = Scalar("select nvl(max(officerid),0)+1 from lib_ptofficer")
+        db.Execute("insert into lib_ptofficer (officerid, username, memberid, offgrpid, officerstatus, lockflag) values (:o, :n, 1003, 1, '1', 0)", New SQLParam(":o", officer), New SQLParam(":n", "mana" & officer))
+        Dim search = CType(Activator.CreateInstance(GetType(Patron.FrmPTSearch)), BelsaVik.ItfPatronSearch)
+        search.sSearchType = 1
+        Dim dialog As Form = search.getForm
+        dialog.Show()
+        Session.Find(Of ComboBox)(dialog, "cmbCondition").SelectedIndex = 2
+        Session.Find(Of TextBox)(dialog, "txtKeyword").Text = "P1003"
+        Assert.Empty(Session.Answering("OK", Sub() Session.Raise(dialog, "txtSearch_KeyDown", Nothing, New KeyEventArgs(Keys.Enter))))
+        Assert.Equal("mana" & officer, Session.Find(Of DataGridView)(dialog, "dgvSearchResult").Rows(0).Cells("uBarcode").Value)
+        dialog.Close()
+    End Sub
+
+    <Fact>
     Public Sub CirculationOpensAPatronsCardAndItsChangesAreSaved()
         Dim expiry As String = Scalar("select expiredate from lib_ptuser where userid = 1002")
         Dim editor = CType(Activator.CreateInstance(GetType(Patron.FrmPTMember)), BelsaVik.ItfPatronUser)
