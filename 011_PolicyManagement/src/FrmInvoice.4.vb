@@ -45,6 +45,14 @@ Partial Public Class FrmInvoice
 
     Function AddnewSave() As Boolean
         AddnewSave = False
+        ' A copy (or a new template) is saved first, so that its line is written into it and not
+        ' into the template it was made from; the line's id becomes the copy's.
+        If openMode = BelsaVik.OpenMode.Add Then
+            Dim source As String = invdtemplateid
+            tsbSave_Click(Nothing, EventArgs.Empty)
+            If invdtemplateid = source Then Return False
+            If txtaddname.Tag.ToString <> "" Then txtaddname.Tag = dictTempid(txtaddname.Tag.ToString)
+        End If
         Dim db As New DbExecute
         If db.OpenConn Then
 
@@ -182,9 +190,9 @@ Partial Public Class FrmInvoice
 
             Try
                 strSQL = "insert into lib_cirinvdtemp (cirinvdtempid, cirinvdquery, "
-                strSQL &= " ownerofficer, locationid, cirfintypeid, printtype)"
+                strSQL &= " ownerofficer, locationid, cirfintypeid, printtype, papersize, padding)"
                 strSQL &= " values ( lib_cirinvdtemp_seq.nextval, :cirinvdquery, "
-                strSQL &= " :ownerofficer, :locationid, :cirfintypeid, :printtype) returning cirinvdtempid into :ocirinvdtempid"
+                strSQL &= " :ownerofficer, :locationid, :cirfintypeid, :printtype, :papersize, :padding) returning cirinvdtempid into :ocirinvdtempid"
                 cmdS.Parameters.Clear()
                 ' tempCopy must already be set, as Load_default does, or this line throws and
                 ' nothing is inserted.
@@ -193,6 +201,8 @@ Partial Public Class FrmInvoice
                 cmdS.Parameters.Add(":locationid", BelsaVik.Library.LibConfig.LocationID)
                 cmdS.Parameters.Add(":cirfintypeid", tempCopy.Item("cirfintypeid").ToString)
                 cmdS.Parameters.Add(":printtype", tempCopy.Item("printtype").ToString)
+                cmdS.Parameters.Add(":papersize", tempCopy.Item("papersize").ToString)
+                cmdS.Parameters.Add(":padding", tempCopy.Item("padding").ToString)
                 cmdS.Parameters.Add(":ocirinvdtempid", OracleDbType.Int32).Direction = ParameterDirection.ReturnValue
                 cmdS.CommandText = strSQL
                 cmdS.ExecuteNonQuery()

@@ -14,4 +14,4 @@ CREATE TABLE lib_cirinvdtemplate (
 -- lib_cirinvdtemp_seq, under the name lib_cirinvdtemp: the same templates the list and editor read.
 CREATE SEQUENCE lib_cirinvdtemp_seq;
 CREATE VIEW lib_cirinvdtemp AS
-    SELECT cirinvdtempid, cirinvdquery, ownerofficer, locationid, cirfintypeid, printtype FROM lib_cirinvdtemplate;
+    SELECT cirinvdtempid, cirinvdquery, ownerofficer, locationid, cirfintypeid, printtype, papersize, padding FROM lib_cirinvdtemplate;

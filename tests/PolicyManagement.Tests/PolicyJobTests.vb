@@ -330,14 +330,28 @@ Partial Public Class PolicyJobTests
     <Fact>
     Public Sub M11_ACopiedReceiptTemplateGetsItsOwnFields()
         Dim source = Scalar("select min(cirinvdtempid) from lib_cirinvdtemplate")
-        Dim before = Scalar("select max(cirinvdtempid) from lib_cirinvdtemplate")
         Dim copy As New PolicyManagement.FrmInvoice(BelsaVik.OpenMode.NewMode, source)
         copy.Show()
-        Assert.Empty(Session.Answering("OK", Sub() Item(copy, "tsbSave").PerformClick()))
+        ' A line edited before the copy is saved goes into the copy, not into its source.
+        Dim grid = Session.Find(Of DataGridView)(copy, "dgvData")
+        Dim line = CStr(grid.Rows(1).Cells("colINVTEMPDATAID").Value)
+        Dim text = Scalar("select data from lib_cirinvdtempdata where invtempdataid=:l", New SQLParam(":l", line))
+        grid.Rows(1).Cells("ChkData").Value = True
+        Item(copy, "tsbEdit").PerformClick()
+        Session.Find(Of TextBox)(copy, "txtadddata").Text = "copied line"
+        Assert.Empty(Session.Answering("OK", Sub() Session.Find(Of Button)(copy, "btnAddnewSave").PerformClick()))
         copy.Close()
-        Dim id = Scalar("select max(cirinvdtempid) from lib_cirinvdtemplate where cirinvdtempid<>:b and cirfintypeid=(select cirfintypeid from lib_cirinvdtemplate where cirinvdtempid=:s)", New SQLParam(":b", before), New SQLParam(":s", source))
+        Assert.Equal(text, Scalar("select data from lib_cirinvdtempdata where invtempdataid=:l", New SQLParam(":l", line)))
+        ' A copy is its officer's own: the newest of them (the seeded templates have no owner).
+        Dim id = Scalar("select max(cirinvdtempid) from lib_cirinvdtemplate where ownerofficer is not null")
         Assert.NotEqual("", id)
         Assert.Equal(Scalar("select count(*) from lib_cirinvdtempdata where cirinvdtempid=:s", New SQLParam(":s", source)), Scalar("select count(*) from lib_cirinvdtempdata where cirinvdtempid=:c", New SQLParam(":c", id)))
+        Assert.Equal("1", Scalar("select count(*) from lib_cirinvdtempdata where cirinvdtempid=:c and data='copied line'", New SQLParam(":c", id)))
+        ' The copy keeps its source's paper, so it reopens with its lines and no message.
+        Dim reopened As New PolicyManagement.FrmInvoice(BelsaVik.OpenMode.EditMode, id)
+        Assert.Empty(Session.Answering("OK", Sub() reopened.Show()))
+        Assert.NotEqual(0, Session.Find(Of DataGridView)(reopened, "dgvData").Rows.Count)
+        reopened.Close()
         Dim form = Open("mnuPOCirReciept")
         Assert.Contains(Session.Find(Of ListView)(form, "lsvtemplate").Items.Cast(Of ListViewItem), Function(i) i.SubItems(1).Text = id)
         form.Close()
