@@ -106,8 +106,13 @@ Public Class FrmPOSrlAtTag
         ' every load.
         dsArticle.Tag.Rows.Clear()
         For Each dr1 As DataRow In dt1.Rows
-            dgvJTag.Rows.Add(False, dr1("tagid").ToString, "", "", Nothing, Nothing)
-            With dgvJTag.Rows(dgvJTag.Rows.Count - 1)
+            ' The row has its tag and its edit and delete images (Mono draws a cross in an image
+            ' cell without one) before it is added: Mono's Rows.Add(values) adds the row first,
+            ' and SelectionChanged then read the new current row's empty tag.
+            Dim tagGridRow As New DataGridViewRow
+            tagGridRow.CreateCells(dgvJTag, False, dr1("tagid").ToString, "", "", ColJTEdit.Image, ColJTDel.Image)
+            dgvJTag.Rows.Add(tagGridRow)
+            With tagGridRow
                 .Cells("ColJTDesc").Value = dr1("tagname").ToString
                 ' Only "1" counts as repeatable. Any other value, including null, shows as N.
                 .Cells("ColJTRepeat").Value = If(dr1("repeatable").ToString = "1", "Y", "N")

@@ -105,10 +105,14 @@ Public Class FrmPOSrlHTag
         ' not every tag.
         InitialLoadData.dsHold.Tag.Rows.Clear()
         For Each row In rowsTag.Rows
-            dgvHTag.Rows.Add(False, row("tagid").ToString, "", "", _
-                             Nothing, Nothing)
+            ' The row has its tag and its edit and delete images (Mono draws a cross in an image
+            ' cell without one) before it is added: Mono's Rows.Add(values) adds the row first,
+            ' and SelectionChanged then read the new current row's empty tag.
+            Dim tagGridRow As New DataGridViewRow
+            tagGridRow.CreateCells(dgvHTag, False, row("tagid").ToString, "", "", ColHTEdit.Image, ColHTDel.Image)
+            dgvHTag.Rows.Add(tagGridRow)
 
-            With dgvHTag.Rows(dgvHTag.Rows.Count - 1)
+            With tagGridRow
                 .Cells("ColHTDesc").Value = row("tagname").ToString
                 ' Only a stored "1" counts as repeatable. Any other value, including null, shows
                 ' "N" and maps to False in the dataset.

@@ -22,6 +22,18 @@ Partial Public Class PolicyJobTests
     End Sub
 
     <Fact>
+    Public Sub M16_TheTagListsReloadOnTheirFirstTagsIndicators()
+        For Each s In {"mnuListHTag H lib_srlindicator", "mnuListAtTag J lib_srljindicator"}
+            Dim p = s.Split(" "c)
+            Dim form = Open(p(0))
+            Session.Raise(form, "Navigate_Click", Item(form, "tsbFirst"), EventArgs.Empty)
+            Dim first = CStr(Session.Find(Of DataGridView)(form, "dgv" & p(1) & "Tag").CurrentRow.Cells("Col" & p(1) & "TID").Value)
+            Assert.Equal(Scalar("select count(*) from " & p(2) & " where tagid=:t", New SQLParam(":t", first)), Session.Find(Of DataGridView)(form, "dgv" & p(1) & "Indicator").Rows.Count.ToString)
+            form.Close()
+        Next
+    End Sub
+
+    <Fact>
     Public Sub M20_AFloorNamedTwiceInABranchIsRefusedAndTheFirstIsListed()
         Dim name As String = "Floor " & Guid.NewGuid.ToString("N").Substring(0, 6)
         Dim form = Open("mnuPOInv")
