@@ -114,7 +114,46 @@ Public Class FrmPOSrlBinding
 
     End Sub
 
+    ''' <summary>
+    ''' Keys are branch ids and values are branch names for the prompt. Each Yes deletes that
+    ''' branch's setting at once and reloads the grid; each No clears every tick in the grid.
+    ''' </summary>
+    Private Sub deleteBindPara(ByVal arBindPara As Dictionary(Of String, String))
+        Dim DbExecute As New Database.DbExecute
+        For Each dr As KeyValuePair(Of String, String) In arBindPara
+            Dim msg2 As String = getMessage("ท่านต้องการการลบรายการเอกสารของสาขา""{0}"" ใช่หรือไม่ ", dr.Value)
+            If MessageBox.Show(msg2, "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+                strSQL = "delete from LIB_SRLBINDINGPARAMETER where locationid=:locationid"
+                DbExecute.OpenConn(Nothing)
+                Comm = New OracleCommand(strSQL, DbExecute.Conn)
+                Comm.Parameters.Add(New OracleParameter("locationid", dr.Key))
+                Comm.ExecuteNonQuery()
+                DbExecute.CloseConn(Nothing)
+                loadAllPara()
+            Else
+                For Each gvr As DataGridViewRow In dgvSetBindPara.Rows
+                    gvr.Cells("ColBindChk").Value = False
+                Next
+            End If
+        Next
+    End Sub
+
     Private Sub TsBindParaDel_Click(sender As Object, e As EventArgs) Handles TsBindParaDel.Click
+        Dim arBindToDel As New Dictionary(Of String, String)
+        ' EndEdit commits a tick still being edited, so the last one is counted.
+        dgvSetBindPara.EndEdit()
+        For Each dr As DataGridViewRow In dgvSetBindPara.Rows
+            If CBool(dr.Cells("ColBindChk").Value) Then
+                arBindToDel(dr.Cells("ColBindLocID").Value.ToString) = dr.Cells("ColBindLocName").Value.ToString
+            End If
+        Next
+
+        If arBindToDel.Count = 0 Then
+            MessageBox.Show(getMessage("กรุณาเลือกรายการที่ต้องการลบ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
+
+        deleteBindPara(arBindToDel)
     End Sub
 
     Private Sub dgvSetBindPara_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvSetBindPara.CellClick
@@ -128,6 +167,8 @@ Public Class FrmPOSrlBinding
                 MessageBox.Show(getMessage("บันทึกเรียบร้อยแล้ว"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Call loadAllPara()
             End If
+        ElseIf colname = dgvSetBindPara.Columns("ColBindDel").Name Then
+            deleteBindPara(New Dictionary(Of String, String) From {{LocId, dgvSetBindPara.CurrentRow.Cells("ColBindLocName").Value.ToString}})
         End If
     End Sub
 

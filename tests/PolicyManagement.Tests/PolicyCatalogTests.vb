@@ -34,6 +34,18 @@ Partial Public Class PolicyJobTests
     End Sub
 
     <Fact>
+    Public Sub M16_ATickedBindingSettingIsDeletedOnceConfirmed()
+        db.Execute("insert into lib_srlbindingparameter (locationid, autoprepare) values (2, 'No')")
+        Dim form = Open("mnuSrlLocParameter")
+        Dim grid = Session.Find(Of DataGridView)(form, "dgvSetBindPara")
+        grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ColBindLocID").Value) = "2").Cells("ColBindChk").Value = True
+        Dim said = Session.Answering("Yes", Sub() Item(form, "TsBindParaDel").PerformClick())
+        Assert.Contains(said, Function(m) m.Contains(Scalar("select locationnamethai from lib_location where locationid=2")))
+        Assert.Equal("0", Scalar("select count(*) from lib_srlbindingparameter where locationid=2"))
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub M20_AFloorNamedTwiceInABranchIsRefusedAndTheFirstIsListed()
         Dim name As String = "Floor " & Guid.NewGuid.ToString("N").Substring(0, 6)
         Dim form = Open("mnuPOInv")
