@@ -445,26 +445,26 @@ Public Class AcqPolicy
     End Function
 
     ''' <summary>
-    ''' A transfer with the location's document template (docname, e.g. transfer-TH) and the names of
+    ''' A transfer with the location's document template (docabb, e.g. transfer-TH, of type isdoc) and the names of
     ''' the officer, the two units and their approvers.
     ''' </summary>
     Public Function QueryTransferDoc(ByVal docname As String, ByVal tnfid As String, ByVal isdoc As Integer) As DataTable
         Dim dt = Rows("select t.* from lib_acqtransfer t where t.tnfid = :tnfid", New SQLParam(":tnfid", tnfid))
-        Return AddDocument(dt, docname, "transferor", "transferee")
+        Return AddDocument(dt, docname, isdoc, "transferor", "transferee")
     End Function
 
     ''' <summary>A borrowing with its document template, as QueryTransferDoc.</summary>
     Public Function QueryBorrowDoc(ByVal docname As String, ByVal borid As String, ByVal isdoc As Integer) As DataTable
         Dim dt = Rows("select br.* from lib_acqborrowing br where br.borid = :borid", New SQLParam(":borid", borid))
-        Return AddDocument(dt, docname, "lender", "borrower")
+        Return AddDocument(dt, docname, isdoc, "lender", "borrower")
     End Function
 
-    Private Function AddDocument(ByVal dt As DataTable, ByVal docname As String, ByVal fromCol As String, ByVal toCol As String) As DataTable
+    Private Function AddDocument(ByVal dt As DataTable, ByVal docname As String, ByVal isdoc As Integer, ByVal fromCol As String, ByVal toCol As String) As DataTable
         For Each c In {"docname", "subject", "body", "footer", "patron", "position", "tel", "fax", "officername", "fromname", "toname", "fromapprover", "toapprover"}
             If Not dt.Columns.Contains(c) Then dt.Columns.Add(c, GetType(String))
         Next
-        Dim tpl = Rows("select docname, subject, ""body"" as body, footer, patron, position, tel, fax from lib_acqdocumenttemplate where docname = :docname and locationid = :locationid",
-                       New SQLParam(":docname", docname), New SQLParam(":locationid", BelsaVik.Library.LibConfig.LocationID))
+        Dim tpl = Rows("select docname, subject, ""body"" as body, footer, patron, position, tel, fax from lib_acqdocumenttemplate where docabb = :docname and doctype = :doctype and locationid = :locationid",
+                       New SQLParam(":docname", docname), New SQLParam(":doctype", isdoc.ToString), New SQLParam(":locationid", BelsaVik.Library.LibConfig.LocationID))
         For Each dr As DataRow In dt.Rows
             If tpl.Rows.Count > 0 Then
                 For Each c In {"docname", "subject", "body", "footer", "patron", "position", "tel", "fax"}

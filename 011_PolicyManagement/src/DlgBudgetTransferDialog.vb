@@ -178,8 +178,8 @@ Public Class DlgBudgetTransferDialog
                     strSQL &= " values("
                     strSQL &= textgenid & ""
                     strSQL &= ",'" & textcode & "'"
-                    strSQL &= "," & _FromUPID
                     strSQL &= "," & _ToUPID
+                    strSQL &= "," & _FromUPID
                     strSQL &= ",'" & datetoday & "'"
                     strSQL &= ",'" & timenow & "'"
                     strSQL &= ",:tnfamount"

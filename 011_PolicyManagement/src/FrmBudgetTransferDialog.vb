@@ -302,8 +302,8 @@ Public Class FrmBudgetTransferDialog
                     cmd.CommandText = strSQL
                     cmd.Parameters.Add(New OracleParameter("tnfid", tnfid))
                     cmd.Parameters.Add(New OracleParameter("tnfcode", tnfcode))
-                    cmd.Parameters.Add(New OracleParameter("transferee", _FromUPID))
-                    cmd.Parameters.Add(New OracleParameter("transferor", _ToUPID))
+                    cmd.Parameters.Add(New OracleParameter("transferee", _ToUPID))
+                    cmd.Parameters.Add(New OracleParameter("transferor", _FromUPID))
                     cmd.Parameters.Add(New OracleParameter("tnfdate", tnfdate))
                     cmd.Parameters.Add(New OracleParameter("tnftime", tnftime))
                     cmd.Parameters.Add(New OracleParameter("tnfamount", TNFAMOUNT))

@@ -42,3 +42,10 @@ insert into lib_blockcode (blockid, blockdesth) values (1, 'ค่าปรั�
 -- position is added to a line.
 insert into lib_ptline (lineid, linenamethai, linenameeng, linestatus) values (1, 'สายวิชาการ', 'Academic', 1), (2, 'สายสนับสนุน', 'Support', 1);
 select setval(lib_ptline_seq, 2);
+-- The budget transfer document of the central library (M19, M28), as Acquisition's documents: its
+-- code (docabb) in Thai and English, each as a document (doctype 1) and an e-mail (2).
+insert into lib_acqdocumenttemplate (docid, docabb, docname, doctype, language, locationid, subject, "body", footer, patron, position, tel, fax) values
+ (110, 'transfer-TH', 'ใบโอนงบประมาณ', 1, 'tha', 1, 'การโอนงบประมาณ', 'ห้องสมุดขอแจ้งการโอนงบประมาณระหว่างหน่วยงานตามรายการนี้', 'ขอแสดงความนับถือ', 'ผู้อำนวยการห้องสมุด', 'ผู้อำนวยการห้องสมุด', '02-000-0000', '02-000-0001'),
+ (111, 'transfer-TH', 'ใบโอนงบประมาณ', 2, 'tha', 1, 'การโอนงบประมาณ', 'ห้องสมุดขอแจ้งการโอนงบประมาณระหว่างหน่วยงานตามรายการนี้', 'ขอแสดงความนับถือ', 'ผู้อำนวยการห้องสมุด', 'ผู้อำนวยการห้องสมุด', '02-000-0000', '02-000-0001'),
+ (112, 'transfer-EN', 'ใบโอนงบประมาณ', 1, 'en', 1, 'Budget transfer', 'The library transfers the budget between the units listed below.', 'Yours sincerely', 'Library Director', 'Library Director', '02-000-0000', '02-000-0001'),
+ (113, 'transfer-EN', 'ใบโอนงบประมาณ', 2, 'en', 1, 'Budget transfer', 'The library transfers the budget between the units listed below.', 'Yours sincerely', 'Library Director', 'Library Director', '02-000-0000', '02-000-0001');

@@ -89,7 +89,8 @@ Partial Public Class PolicyJobTests
                                          ElseIf TypeOf f Is PolicyManagement.FrmBudgetDoc AndAlso f.Visible Then
                                              Dim viewer = Session.Find(Of Microsoft.Reporting.WinForms.ReportViewer)(f, "ReportViewer1")
                                              Dim page = Xml.Linq.XDocument.Load(viewer.LocalReport.ReportPath).Descendants.First(Function(x) x.Name.LocalName = "PageWidth").Value
-                                             printed = page & "|" & CType(viewer.LocalReport.DataSources(0).Value, DataTable).Rows.Count
+                                             Dim doc = CType(viewer.LocalReport.DataSources(0).Value, DataTable)
+                                             printed = page & "|" & doc.Rows.Count & "|" & (CStr(doc.Rows(0)("SUBJECT")) <> "") & "|" & CStr(doc.Rows(0)("toname"))
                                              f.Close()
                                          End If
                                      Next
@@ -102,8 +103,10 @@ Partial Public Class PolicyJobTests
             t.Stop()
             answers.Stop()
         End Try
-        ' The transfer document is laid out on the location's A4 page with the transfer.
-        Assert.Equal("21cm|1", printed)
+        ' The transfer document is laid out on the location's A4 page with the transfer, the texts of
+        ' its template and the receiving unit.
+        Dim receiver = New PolicyManagement.AcqPolicy().GetBudgetName("2")
+        Assert.Equal("21cm|1|True|" & receiver, printed)
         Assert.Equal(transfers + 1, Val(Scalar("select count(*) from lib_acqtransfer where tnfamount=1000")))
         ' The receiving unit gains the amount and the giving unit's reserve loses it, once.
         Assert.Equal(before + 2000, Val(Scalar("select balance from lib_acqunitpolicy where upid=2")) - Val(Scalar("select balancetemp from lib_acqunitpolicy where upid=1")))
@@ -119,7 +122,7 @@ Partial Public Class PolicyJobTests
         Finally
             answers.Stop()
         End Try
-        Assert.Equal("21cm|1", printed)
+        Assert.Equal("21cm|1|True|" & receiver, printed)
         form.Close()
     End Sub
 End Class
