@@ -79,7 +79,8 @@ Public Class UcSummaryBudget
 End Class
 
 ''' <summary>
-''' What each budget unit of the open years has used: amount, used (amount less balance), moved by
+''' What each budget unit of the open years has used: amount, used (amount less balance, less what it
+''' gave and plus what it received by transfer, which moves the balance but is no spending), moved by
 ''' transfer and borrowing, and what is left.
 ''' </summary>
 Public Class UcSummaryUseBudget
@@ -93,7 +94,7 @@ Public Class UcSummaryUseBudget
     End Sub
 
     Protected Overrides Function ReportSql() As String
-        Return "select u.unitnamethai || ' ' || b.year as Colunitnamethai, u.unitcode as ColCode, uc.amount as Colamount, nvl(uc.amount, 0) - nvl(uc.balance, 0) as Coluse," &
+        Return "select u.unitnamethai || ' ' || b.year as Colunitnamethai, u.unitcode as ColCode, uc.amount as Colamount, nvl(uc.amount, 0) - nvl(uc.balance, 0) - nvl(uc.transfermoney, 0) + nvl(uc.rectransfmoney, 0) as Coluse," &
             " (select nvl(sum(tnfamount), 0) from lib_acqtransfer t where t.transferor = uc.upid) as Coltransfer," &
             " (select nvl(sum(boramount), 0) from lib_acqborrowing r where r.borrower = uc.upid) as Colborrow," &
             " uc.balance as Column1, uc.balancetemp as Column2, uc.balancetemp as Coltotal" & Units & " order by b.year, u.unitnamethai"

@@ -234,6 +234,27 @@ Public Class AcqJobTests
     End Sub
 
     <Fact>
+    Public Sub A22_ATransferGivenIsNoSpending()
+        Dim used = Function()
+                       Dim form = Open("budgetreport")
+                       Field(Of TabControl)(form, "TabControl1").SelectedIndex = 1
+                       Dim grid = Field(Of DataGridView)(Field(Of UserControl)(form, "objUcUseBudget"), "dgvList")
+                       Dim sci = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ColCode").Value) = "SCI")
+                       Dim u = CDec(DirectCast(sci.DataBoundItem, DataRowView)("Coluse"))
+                       form.Close()
+                       Return u
+                   End Function
+        Dim before = used()
+        ' The giving unit as the transfer dialogs leave it: its balance and its transfer total moved.
+        db.Execute("update lib_acqunitpolicy set balance = balance - 1000, transfermoney = nvl(transfermoney, 0) + 1000 where upid = 2")
+        Try
+            Assert.Equal(before, used())
+        Finally
+            db.Execute("update lib_acqunitpolicy set balance = balance + 1000, transfermoney = transfermoney - 1000 where upid = 2")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub A23_VendorStatisticsCountTheReceivedCopies()
         ReceiveTitle(OrderTitle("6"), "RC003")
         Dim form = Open("vendorreport")
