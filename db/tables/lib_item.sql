@@ -1,3 +1,5 @@
+-- entrydate defaults to the Buddhist-era date, for the copies the catalogue's item screens add
+-- without it (FrmItem, FrmItemList), whose item screen shows it as the date created.
 CREATE TABLE lib_item (
     accessionno VARCHAR2(255),
     barcode VARCHAR2(255),
@@ -14,7 +16,7 @@ CREATE TABLE lib_item (
     copysort VARCHAR2(255),
     countcheckout VARCHAR2(255),
     currentlocationid NUMBER,
-    entrydate VARCHAR2(30),
+    entrydate VARCHAR2(30) DEFAULT (concat(year(curdate()) + 543, date_format(curdate(), '%m%d'))),
     inventflag VARCHAR2(255),
     inventsort VARCHAR2(255),
     itemclassid NUMBER,

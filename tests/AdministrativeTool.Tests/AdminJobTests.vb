@@ -29,7 +29,7 @@ Public Class AdminJobTests
         Dim asked = Session.Answering("Yes", Sub() Session.Raise(form, "dgvOfficerLock_CellClick", grid, New DataGridViewCellEventArgs(grid.Columns("ColUnlock").Index, row.Index)))
         Assert.Single(asked)
         Assert.Equal("0", Scalar("select lockflag from lib_ptofficer where officerid=:id", New SQLParam(":id", id)))
-        Assert.Equal("1", Scalar("select count(*) from lib_ptofficerhistory where editedofficerid=:id and actionid=2", New SQLParam(":id", id)))
+        Assert.Equal("1", Scalar("select count(*) from lib_ptofficerhistory where editedofficerid=:id and actionid=2 and length(actdate||acttime)=14", New SQLParam(":id", id)))
         form.Close()
     End Sub
 

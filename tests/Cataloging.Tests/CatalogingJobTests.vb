@@ -433,6 +433,7 @@ Public Class CatalogingJobTests
         End Using
         SaveItem(bibid, barcode, "QA76.73 .V5 2010")
         Assert.Equal("QA76.73 .V5 2010", Scalar("select callno from lib_item where bibid=:b and barcode=:c and controlstatus=1", New SQLParam(":b", bibid), New SQLParam(":c", barcode)))
+        Assert.Equal(8, Scalar("select entrydate from lib_item where barcode=:c", New SQLParam(":c", barcode)).Length)
         Assert.Contains(SaveItem(bibid, barcode, "QA76.73 .V5 2010 ฉ.2"), Function(m) m.Contains("รหัสบาร์โค้ดซ้ำ"))
         Assert.Equal("1", Scalar("select count(*) from lib_item where barcode=:c", New SQLParam(":c", barcode)))
         ' The item list gives the call number its width, padding included
