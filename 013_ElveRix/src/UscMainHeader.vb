@@ -634,11 +634,11 @@ Public Class UscMainHeader
                 If MessageBox.Show(BelsaVik.MessageLanguage.getMessage(Me.GetType, "คุณต้องการออกจากระบบหรือไม่"), "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     ' This clears the note only on the current open session row, which has no
                     ' logoff date, for this officer and client, before the restart returns to
-                    ' login.
+                    ' login. Offline there is no database to update, as on closing the main window.
                     Dim sql = "update lib_useronline set note='' "
                     sql += "where officerid=:OfficerID and clientid=:ClientID and logoffdate is null "
                     Dim dbExec As New BelsaVik.Database.DbExecute
-                    dbExec.Execute(sql,
+                    If Not BelsaVik.PublicVar.OfflineMode Then dbExec.Execute(sql,
                         New BelsaVik.Database.SQLParam(":OfficerID", BelsaVik.Member.Users.UserID, Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100),
                         New BelsaVik.Database.SQLParam(":ClientID", BelsaVik.PublicVar.ClientID, Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100))
                     Application.Restart()
