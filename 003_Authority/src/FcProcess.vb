@@ -252,7 +252,7 @@ Public Class FcProcess
             ' usebibdate||usebibtime must be exactly 14 digits in yyyyMMddHHmmss form, or
             ' ParseExact throws. The age is measured against server time, not the client clock.
             Dim usebibdate As DateTime = DateTime.ParseExact(time, "yyyyMMddHHmmss", Globalization.CultureInfo.CurrentCulture)
-            Dim now As DateTime = DateTime.ParseExact(BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddHHmmss", True), "yyyyMMddHHmmss", Globalization.CultureInfo.CurrentCulture)
+            Dim now As DateTime = DateTime.ParseExact(BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddHH24miss", True), "yyyyMMddHHmmss", Globalization.CultureInfo.CurrentCulture)
             Dim times As Long = DateDiff(DateInterval.Minute, usebibdate, now)
 
             If times < timeHandle Then

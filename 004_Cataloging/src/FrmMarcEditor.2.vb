@@ -80,6 +80,9 @@ Partial Public Class FrmMarcEditor
     End Function
 
     Public Function getForm(ByVal bibid As String, ByVal m As OpenBibMode) As Form Implements ItfMarcEditor.getForm
+        ' A record opened for edit is held (lib_bibhandle) until the editor closes; one that
+        ' another officer holds opens for view only.
+        If m = OpenBibMode.Edit AndAlso Not GlobalFunction.checkBibHandle(bibid) Then m = OpenBibMode.Reference
         _mode = m
         ' The id is taken only for modes that open an existing record. AddNew and CopyNew keep the
         ' current _BibID.

@@ -167,7 +167,7 @@ Module GlobalFunction
             If timehandle = 0 Then timehandle = 5
             ' usebibdate||usebibtime must form yyyyMMddHHmmss or ParseExact throws.
             Dim oldDt As DateTime = DateTime.ParseExact(usetime, "yyyyMMddHHmmss", System.Globalization.CultureInfo.CurrentCulture)
-            Dim newDt As DateTime = DateTime.ParseExact(BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddHHmmss", True), "yyyyMMddHHmmss", System.Globalization.CultureInfo.CurrentCulture)
+            Dim newDt As DateTime = DateTime.ParseExact(BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddHH24miss", True), "yyyyMMddHHmmss", System.Globalization.CultureInfo.CurrentCulture)
             ' DateDiff counts minute boundaries crossed, not elapsed seconds. Example: 10:00:59 to
             ' 10:01:00 counts as 1.
             Dim minute As Long = DateDiff(DateInterval.Minute, oldDt, newDt)

@@ -182,6 +182,30 @@ Public Class CatalogingJobTests
     End Sub
 
     <Fact>
+    Public Sub C03_EditHoldsTheRecordWhichAnotherOfficerSeesInUseUntilItsHoldIsOld()
+        Dim bibid As String = NewRecord("ใช้งาน " & Guid.NewGuid.ToString("N").Substring(0, 6))
+        Dim held As String = "select officerid from lib_bibhandle where bibid=:b and length(usebibdate||usebibtime)=14"
+        Dim editor = CType(New Cataloging.FrmMarcEditor(BelsaVik.RecordSource.Catalog).getForm(bibid, BelsaVik.OpenBibMode.Edit), Form)
+        Assert.Equal(BelsaVik.Member.Users.UserID, Scalar(held, New SQLParam(":b", bibid)))
+        editor.Show()
+        editor.Close()
+        Assert.Equal("", Scalar(held, New SQLParam(":b", bibid)))
+        ' Another officer's hold, as the database dates it: the record opens for view only
+        db.Execute("insert into lib_ptofficer (officerid, memberid, username) values (99, 1, 'other')")
+        db.Execute("insert into lib_bibhandle (bibid, officerid, ipaddress) values (:b, 99, '10.0.0.9')", New SQLParam(":b", bibid))
+        Dim view As New Cataloging.FrmMarcEditor(BelsaVik.RecordSource.Catalog)
+        Assert.Contains(Session.Answering("OK", Sub() view.getForm(bibid, BelsaVik.OpenBibMode.Edit)), Function(m) m.Contains("ผู้ดูแล"))
+        Assert.Equal(BelsaVik.OpenBibMode.ViewRecord, Part(Of Cataloging.UscMarcEditorMenu)(view, "mnuEditor").WorkMode)
+        view.Close()
+        ' Held longer than TimeHandle (30 minutes) by the server's clock: this officer takes it over
+        Dim old = Date.ParseExact(BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddHH24miss", True), "yyyyMMddHHmmss", Globalization.CultureInfo.CurrentCulture).AddMinutes(-40)
+        db.Execute("update lib_bibhandle set usebibdate=:d, usebibtime=:t where bibid=:b", New SQLParam(":d", old.ToString("yyyyMMdd")), New SQLParam(":t", old.ToString("HHmmss")), New SQLParam(":b", bibid))
+        Assert.Empty(Session.Answering("OK", Sub() editor = CType(New Cataloging.FrmMarcEditor(BelsaVik.RecordSource.Catalog).getForm(bibid, BelsaVik.OpenBibMode.Edit), Form)))
+        Assert.Equal(BelsaVik.Member.Users.UserID, Scalar(held, New SQLParam(":b", bibid)))
+        editor.Close()
+    End Sub
+
+    <Fact>
     Public Sub C03_DeleteIsRefusedWhileAnItemHoldsTheRecordThenRemovesItAndItsIndex()
         Dim bibid As String = NewRecord("ลบ " & Guid.NewGuid.ToString("N").Substring(0, 6))
         db.Execute("insert into lib_item (itemid, barcode, bibid) values (:i, :c, :b)", New SQLParam(":i", "d" & bibid), New SQLParam(":c", "D" & bibid), New SQLParam(":b", bibid))
