@@ -450,7 +450,7 @@ Public Class ResourceDelivery
         Try
             Dim clsdb As New DbExecute
             Dim strSQL As String
-            strSQL = "select requestid from lib_nddreqitem r "
+            strSQL = "select r.requestid from lib_nddreqitem r "
             strSQL &= " Left join lib_item i on r.itemid = i.itemid "
             strSQL &= " left join lib_nddrequest m on r.requestid = m.requestid"
             strSQL &= " where i.barcode = :barcode"

@@ -664,6 +664,15 @@ Public Class CirJobTests
         form.Close()
     End Sub
 
+    <Fact>
+    Public Sub ARequestIsFoundByTheBarcodeOfItsCopy()
+        ResetDeliveryRequest()
+        Dim form = Session.OpenFromMenu(menu, "mnuNewRD")
+        Assert.Empty(Ask("OK", Sub() Enter(form, "txtrequestcode", "CIR0008")))
+        Assert.Equal("RD690001", Ctl(Of TextBox)(form, "txtrequestcode").Text)
+        form.Close()
+    End Sub
+
     ''' <summary>Checks the item in on the check-in screen; returns the fine charged on the loan.</summary>
     Private Function FineOnCheckIn(barcode As String, cirid As String) As String
         Dim form = Session.OpenFromMenu(menu, "mnuCheckIN")
