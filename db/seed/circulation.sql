@@ -50,6 +50,10 @@ insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirfla
 insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 26, 'On hold shelf at another branch', 'รอผู้จองมารับ (ต่างสาขา)', 1 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 26);
 insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 27, 'Requested for delivery', 'รอจัดส่ง', 1 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 27);
 insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 29, 'Waiting for the requester', 'รอผู้ขอยืมมารับ', 1 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 29);
+-- A copy reported lost (FrmCirLostItem.TransacAddLost writes 35), and one whose loss was settled by the patron
+-- (TransacLibAcq, TransacBuy, TransacOtherpay write 4).
+insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 35, 'Reported lost', 'แจ้งหาย', 0 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 35);
+insert into lib_itemstatus (itemstatusid, itemstatusname, itemstatusdesc, cirflag) select 4, 'Lost and paid', 'แจ้งหาย ชำระแล้ว', 0 from dual where not exists (select 1 from lib_itemstatus where itemstatusid = 4);
 insert into lib_ciritemholdstatus (holdstatus, statusnamethai, statusnameeng) select 0, 'รอดำเนินการ', 'Waiting' from dual where not exists (select 1 from lib_ciritemholdstatus where holdstatus = 0);
 insert into lib_ciritemholdstatus (holdstatus, statusnamethai, statusnameeng) select 1, 'แจ้งผู้จองแล้ว', 'Ready for pickup' from dual where not exists (select 1 from lib_ciritemholdstatus where holdstatus = 1);
 insert into lib_ciritemholdstatus (holdstatus, statusnamethai, statusnameeng) select 2, 'รับแล้ว', 'Picked up' from dual where not exists (select 1 from lib_ciritemholdstatus where holdstatus = 2);

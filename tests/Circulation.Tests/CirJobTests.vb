@@ -409,7 +409,14 @@ Public Class CirJobTests
         Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("colCheckoutcirid").Value) = cirid)
         grid.CurrentCell = row.Cells("colInformLost")
         Ask("Yes", Sub() Raise(form, "dgvCheckout_CellClick", grid, New DataGridViewCellEventArgs(grid.Columns("colInformLost").Index, row.Index)))
-        Assert.Equal("35", Scalar("select itemstatusid from lib_item where itemid = '6002-1'"))
+        Dim status = Function()
+                         Dim search = Session.OpenFromMenu(menu, "mnuSearchItem")
+                         Enter(search, "txtSearch", "CIR0003")
+                         Dim shown = CStr(Ctl(Of DataGridView)(search, "dgvItem").Rows(0).Cells("colStatus").Value)
+                         search.Close()
+                         Return shown
+                     End Function
+        Assert.Equal("แจ้งหาย", status())
         Dim notice = Application.OpenForms.OfType(Of Global.Circulation.FrmCirDoc).Single
         notice.Close()
         Raise(form, "tsbCheckoutHistory_Click", Nothing, EventArgs.Empty)
@@ -421,6 +428,7 @@ Public Class CirJobTests
         Ctl(Of RadioButton)(form, "rbtLibAcq").Checked = True
         Ask("Yes", Sub() Raise(form, "btnPayLost_Click", Nothing, EventArgs.Empty))
         Assert.Equal(0, lost.Rows.Count)
+        Assert.Equal("แจ้งหาย ชำระแล้ว", status())
         Assert.Equal("2550", Scalar("select sum(paymoney) from lib_cirtransac where cirid = :c and invoiceid is not null", New SQLParam(":c", cirid)))
         Assert.Contains(Ctl(Of DataGridView)(form, "dgvlosthistory").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("colhiscirid").Value) = cirid)
         form.Close()
