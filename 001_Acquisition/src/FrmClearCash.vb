@@ -133,6 +133,8 @@ Public Class FrmClearCash
             dt = GetRowsByBrcid(db, strSQL)
             If db.GetError = "" Then
                 If dt Is Nothing OrElse dt.Rows.Count = 0 Then
+                    ' None of the borrowing's copies is received yet: there is nothing to clear.
+                    Exit Sub
                 Else
                     ' Selects the vendor of the first item. This needs the combo already bound by
                     ' Load_Vendor.

@@ -172,9 +172,9 @@ Partial Public Class UcNoReceiptOrder
 
 #Region "Start and lists"
     ''' <summary>
-    ''' In receive mode (UcReceiptOrder) the copies ordered and not yet received (601) are listed and
-    ''' Save receives them (Insert_Examine); otherwise the copies received but not complete (602,
-    ''' 603) are inspected again.
+    ''' In receive mode (UcReceiptOrder) the copies ordered or bought with cash and not yet received
+    ''' (601, 702, 703) are listed and Save receives them (Insert_Examine); otherwise the copies
+    ''' received but not complete (602, 603) are inspected again.
     ''' </summary>
     Protected ReadOnly receiveMode As Boolean
 
@@ -203,7 +203,7 @@ Partial Public Class UcNoReceiptOrder
 
     Private ReadOnly Property PendingStatus As String
         Get
-            Return If(receiveMode, "601", "602,603")
+            Return If(receiveMode, "601,702,703", "602,603")
         End Get
     End Property
 
@@ -287,15 +287,15 @@ Partial Public Class UcNoReceiptOrder
     End Sub
 
     ''' <summary>
-    ''' Receive mode: the titles ordered (601) by vendor, order, cash requisition or borrowing, with
-    ''' their ordered copies, all to be received.
+    ''' Receive mode: the titles ordered or bought with cash (PendingStatus) by vendor, order, cash
+    ''' requisition or borrowing, with their copies, all to be received.
     ''' </summary>
     Private Sub Query_OrderedItem(ByVal type As String, ByVal key As String)
         DgvReceipt.Rows.Clear()
         ResourceDT = Nothing
         If type = "clear" OrElse key = "0" OrElse key = "" Then Exit Sub
-        Dim sql As String = "select bib.acqbibid, count(i.acqitemid) as reqQty, nvl(i.price, 0) as price, nvl(i.netprice, nvl(i.price, 0)) as netprice, bib.title || ' / ' || bib.author as title, bib.isbn" &
-            " from lib_acqitem i, lib_acqbib bib where i.acqbibid = bib.acqbibid and i.processid = 601"
+        Dim sql As String = "select bib.acqbibid, count(i.acqitemid) as reqQty, nvl(i.price, 0) as price, nvl(i.netprice, nvl(i.price, 0)) as netprice, bib.title || ' / ' || bib.author as title, bib.isbn, i.processid" &
+            " from lib_acqitem i, lib_acqbib bib where i.acqbibid = bib.acqbibid and i.processid in (" & PendingStatus & ")"
         Select Case type
             Case "vd" : sql &= " and i.vdid = " & CLng(key)
             Case "po" : sql &= " and i.acqitemid in (select acqitemid from lib_acqorderitem where orderid = " & CLng(key) & ")"
@@ -303,7 +303,7 @@ Partial Public Class UcNoReceiptOrder
             Case "brc" : sql &= " and i.acqitemid in (select acqitemid from lib_acqborrowingitem where brcid = " & CLng(key) & ")"
         End Select
         If cmbLocation.SelectedValue IsNot Nothing AndAlso cmbLocation.SelectedValue.ToString <> "9999" Then sql &= " and i.locationid = " & CLng(cmbLocation.SelectedValue)
-        ResourceDT = Rows(sql & " group by bib.acqbibid, nvl(i.price, 0), nvl(i.netprice, nvl(i.price, 0)), bib.title, bib.author, bib.isbn order by title")
+        ResourceDT = Rows(sql & " group by bib.acqbibid, nvl(i.price, 0), nvl(i.netprice, nvl(i.price, 0)), bib.title, bib.author, bib.isbn, i.processid order by title")
         For i As Integer = 0 To ResourceDT.Rows.Count - 1
             With ResourceDT.Rows(i)
                 DgvReceipt.Rows.Add(False, (i + 1).ToString, .Item("acqbibid").ToString, .Item("title").ToString, .Item("isbn").ToString, CDbl(.Item("netprice")).ToString("#,##0.00"),

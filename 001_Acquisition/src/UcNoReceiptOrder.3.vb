@@ -48,7 +48,7 @@ Partial Public Class UcNoReceiptOrder
                         Dim RecepitQTY As Integer = dgvRow.Cells("ColrecpQty").Value.ToString
                         Dim ReceiptCount As Integer = 0
                         Dim dr1() As DataRow = ResourceDT.Select(Filter1)
-                        DTbib = objResource.QueryBIBandITEMRecepit(601, dr1(0).Item("acqbibid").ToString(), cmd)
+                        DTbib = objResource.QueryBIBandITEMRecepit(dr1(0).Item("processid").ToString(), dr1(0).Item("acqbibid").ToString(), cmd)
                         For i As Integer = 0 To DTbib.Rows.Count - 1
                             ArrItemID.Add(DTbib.Rows(i).Item("acqitemid").ToString())
                         Next

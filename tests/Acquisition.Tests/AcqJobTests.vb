@@ -407,11 +407,14 @@ Public Class AcqJobTests
         form.Close()
     End Sub
 
-    <Fact>
-    Public Sub A15_TitleBoughtWithCashOnARequisitionCharged()
-        Dim acqbibid = SendSuggestion("11")
+    ''' <summary>
+    ''' Sends suggestion sgid to acquisition, marks its title for a cash purchase (A10, A11) and
+    ''' opens the cash screen from the shortcut bar with the title ticked.
+    ''' </summary>
+    Private Function OpenCashFor(sgid As String, ByRef acqbibid As String) As Form
+        Dim title = SendSuggestion(sgid)
         Dim selection = Open("selectacq")
-        Tick(Field(Of DataGridView)(selection, "dgvSuggestion"), "ColACQBIBID", acqbibid)
+        Tick(Field(Of DataGridView)(selection, "dgvSuggestion"), "ColACQBIBID", title)
         Session.Answering("Yes", Sub() Session.Raise(selection, "btnCash_Click", Nothing, EventArgs.Empty))
         selection.Close()
         Dim form As Form = Nothing
@@ -419,8 +422,66 @@ Public Class AcqJobTests
                                     menu.CallShortcut("Acquisition.FrmCash", New String() {})
                                     form = BelsaVik.PublicVar.MainForm.ActiveMdiChild
                                 End Sub)
+        Tick(Field(Of DataGridView)(Field(Of UserControl)(form, "objCashResource"), "dgvSuggestion"), "ColACQBIBID", title)
+        acqbibid = title
+        Return form
+    End Function
+
+    ''' <summary>Buys suggestion sgid's title on a cash borrowing from vendor 2 (A15); returns its brcid.</summary>
+    Private Function BorrowCash(sgid As String) As String
+        Dim acqbibid As String = Nothing
+        Dim form = OpenCashFor(sgid, acqbibid)
+        Dim fill = New Dictionary(Of String, Action(Of Form)) From {
+            {"FrmCreateCashBorrowing", Sub(d)
+                                           Global.Acquisition.ComboValue.SelectValue(Field(Of ComboBox)(d, "cmbVendor"), 2)
+                                           Field(Of TextBox)(d, "txtReason").Text = "ซื้อจากร้านหนังสือ"
+                                           Session.Raise(d, "btnSelectBudget_Click", Nothing, EventArgs.Empty)
+                                           Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                           If d.Visible Then d.Close()
+                                       End Sub},
+            {"DlgSelectBudget2", Sub(d)
+                                     Dim g = Field(Of DataGridView)(d, "tgvBudget")
+                                     g.CurrentCell = g.Rows(0).Cells(0)
+                                     Session.Raise(d, "btnOK_Click", Nothing, EventArgs.Empty)
+                                 End Sub}}
+        Run("Yes", Sub() Session.Raise(Field(Of UserControl)(form, "objCashResource"), "btnBRCash_Click", Nothing, EventArgs.Empty), fill)
+        form.Close()
+        Return Scalar("select max(b.brcid) from lib_acqborrowingitem b join lib_acqitem i on b.acqitemid = i.acqitemid where i.acqbibid = :b", New SQLParam(":b", acqbibid))
+    End Function
+
+    <Fact>
+    Public Sub A15_CashBorrowingReceivedOnItsFilterAndClearedWithItsOwnCopiesAlone()
+        For Each sg In {Tuple.Create(31, "การบริการสารสนเทศเชิงรุก"), Tuple.Create(32, "ห้องสมุดเคลื่อนที่")}
+            db.Execute("insert into lib_acqsuggestion (sgid, sgtitle, sgauthor, sgisbn, sgpublisher, sgyear, sgedition, sgquantity, sgprice, sgnetprice, sgreason, sgdate, sgtime, sgstatus, confirmflag, sgrepeatflag, suggestuserid, locationid, mattypeid, mediatype, langcode, prioid, upid, unit) values (:id, :title, 'ผู้แต่ง', '', 2, '2568', '1', 1, 250, 250, 'อ่านประกอบ', '25691220', '100000', 1, 1, 0, 2001, 1, 1, 0, 'tha', 3, 1, 'เล่ม')",
+                       New SQLParam(":id", CStr(sg.Item1)), New SQLParam(":title", sg.Item2))
+        Next
+        Dim received = BorrowCash("31")
+        Dim waiting = BorrowCash("32")
+        ' The receipt's borrowing filter lists the copy bought with the advance (703) and receives it.
+        Dim form = Open("receipt")
+        Dim recp = Field(Of UserControl)(form, "recp1")
+        Global.Acquisition.ComboValue.SelectValue(Field(Of ComboBox)(recp, "cmbBRC"), received)
+        Dim asked = Run("OK", Sub() Session.Raise(recp, "cmbBRC_SelectionChangeCommitted", Nothing, EventArgs.Empty))
+        Dim grid = Field(Of DataGridView)(recp, "DgvReceipt")
+        Assert.True(grid.Rows.Count = 1, received & ": " & String.Join(" | ", asked))
+        grid.Rows(0).Cells(0).Value = True
+        Field(Of TextBox)(recp, "txtReceiptNo").Text = "RC-BR1"
+        Field(Of TextBox)(recp, "txtINVCode").Text = "BS-0031"
+        Dim noExtra = New Dictionary(Of String, Action(Of Form)) From {{"DlgAddReceipt", Sub(d) d.DialogResult = DialogResult.Cancel}}
+        asked = Run("Yes", Sub() Session.Raise(recp, "btnAdd_Click", Nothing, EventArgs.Empty), noExtra)
+        form.Close()
+        Assert.True(Scalar("select count(*) from lib_acqtransaction t join lib_acqborrowingitem b on t.acqitemid = b.acqitemid where b.brcid = :b and t.tstypeid = 10 and t.realamount = -250", New SQLParam(":b", received)) = "1", String.Join(" | ", asked))
+        ' Clearing takes the borrowing's received copies alone: none while its copies wait.
+        Dim rows = Function(brcid As String) Field(Of DataGridView)(New Global.Acquisition.FrmClearCash(brcid), "dgvSuggestion").Rows.Count
+        Assert.Equal(1, rows(received))
+        Assert.Equal(0, rows(waiting))
+    End Sub
+
+    <Fact>
+    Public Sub A15_TitleBoughtWithCashOnARequisitionCharged()
+        Dim acqbibid As String = Nothing
+        Dim form = OpenCashFor("11", acqbibid)
         Dim page = Field(Of UserControl)(form, "objCashResource")
-        Tick(Field(Of DataGridView)(page, "dgvSuggestion"), "ColACQBIBID", acqbibid)
         Dim fill = New Dictionary(Of String, Action(Of Form)) From {
             {"FrmCreateCashRequistion", Sub(d)
                                             Global.Acquisition.ComboValue.SelectValue(Field(Of ComboBox)(d, "cmbVendor"), 1)
