@@ -407,10 +407,11 @@ Public Class FrmPOSrlAtTag
     End Sub
 
     Private Sub dgvJTag_SelectionChanged(sender As Object, e As EventArgs) Handles dgvJTag.SelectionChanged
-        ' CurrentRow is Nothing while the grid is being cleared, and the child grids are left as
-        ' they are.
-        If dgvJTag.CurrentRow Is Nothing Then Exit Sub
-        tagid = dgvJTag.CurrentRow.Cells("ColJTID").Value.ToString
+        ' No row is selected while the grid is being cleared, and the child grids are left as they
+        ' are. The selected row is read, not the current one: after an edit from the grid, Mono
+        ' selects the clicked row of the reloaded list while the current row stays the first one.
+        If dgvJTag.SelectedRows.Count = 0 Then Exit Sub
+        tagid = dgvJTag.SelectedRows(0).Cells("ColJTID").Value.ToString
         ' Subfields and indicators are always reloaded together, so both panels show the same tag.
         loadJSubfield(tagid)
         loadJIndicator(tagid)

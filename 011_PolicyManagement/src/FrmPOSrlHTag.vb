@@ -448,12 +448,14 @@ Public Class FrmPOSrlHTag
     End Sub
 
     Private Sub dgvHTag_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvHTag.SelectionChanged
-        ' CurrentRow is Nothing while the grid is being cleared or is empty, and there is no tag
-        ' to load children for.
-        If dgvHTag.CurrentRow Is Nothing Then
+        ' No row is selected while the grid is being cleared or is empty, and there is no tag to
+        ' load children for. The selected row is read, not the current one: after an edit from
+        ' the grid, Mono selects the clicked row of the reloaded list while the current row stays
+        ' the first one.
+        If dgvHTag.SelectedRows.Count = 0 Then
             Exit Sub
         End If
-        tagid = dgvHTag.CurrentRow.Cells("ColHTID").Value.ToString
+        tagid = dgvHTag.SelectedRows(0).Cells("ColHTID").Value.ToString
         ' Every change of the selected tag reloads both child grids from the database, replacing
         ' their rows and their dataset entries.
         Call loadHoldSubfield(tagid)

@@ -22,13 +22,20 @@ Partial Public Class PolicyJobTests
     End Sub
 
     <Fact>
-    Public Sub M16_TheTagListsReloadOnTheirFirstTagsIndicators()
+    Public Sub M16_TheTagListsShowTheSelectedTagsIndicators()
         For Each s In {"mnuListHTag H lib_srlindicator", "mnuListAtTag J lib_srljindicator"}
             Dim p = s.Split(" "c)
             Dim form = Open(p(0))
             Session.Raise(form, "Navigate_Click", Item(form, "tsbFirst"), EventArgs.Empty)
-            Dim first = CStr(Session.Find(Of DataGridView)(form, "dgv" & p(1) & "Tag").CurrentRow.Cells("Col" & p(1) & "TID").Value)
+            Dim grid = Session.Find(Of DataGridView)(form, "dgv" & p(1) & "Tag")
+            Dim first = CStr(grid.CurrentRow.Cells("Col" & p(1) & "TID").Value)
             Assert.Equal(Scalar("select count(*) from " & p(2) & " where tagid=:t", New SQLParam(":t", first)), Session.Find(Of DataGridView)(form, "dgv" & p(1) & "Indicator").Rows.Count.ToString)
+            ' After an edit from the list, Mono selects the clicked row of the reloaded list while
+            ' the first stays current: the indicators shown are the selected tag's.
+            grid.ClearSelection()
+            grid.Rows(2).Selected = True
+            Dim picked = CStr(grid.Rows(2).Cells("Col" & p(1) & "TID").Value)
+            Assert.Equal(Scalar("select count(*) from " & p(2) & " where tagid=:t", New SQLParam(":t", picked)), Session.Find(Of DataGridView)(form, "dgv" & p(1) & "Indicator").Rows.Count.ToString)
             form.Close()
         Next
     End Sub
