@@ -180,7 +180,7 @@ Public Class FrmPOSrlAtTag
         Next
 
         For Each dr As DataRow In dt.Rows
-            dgvJIndicator.Rows.Add(1)
+            dgvJIndicator.Rows.Add(False, "", "", "", ColJIEdit.Image, ColJIDel.Image)
             With dgvJIndicator.Rows(dgvJIndicator.Rows.Count - 1)
                 .Cells("ColJINo").Value = dr("indicatorno").ToString
                 .Cells("ColJICode").Value = dr("indicatorcode").ToString
@@ -232,7 +232,7 @@ Public Class FrmPOSrlAtTag
         Next
 
         For Each dr As DataRow In dt.Rows
-            dgvJSubfield.Rows.Add(1)
+            dgvJSubfield.Rows.Add(False, "", "", "", ColJSEdit.Image, ColJSDel.Image)
             With dgvJSubfield.Rows(dgvJSubfield.Rows.Count - 1)
                 .Cells("ColJSID").Value = dr("subfield").ToString
                 .Cells("ColJSDesc").Value = dr("description").ToString

@@ -81,7 +81,7 @@ Public Class FrmPOSrlBinding
         End If
         Dim autoPrepare As String = ""
         For Each dr As DataRow In dt.Rows
-            dgvSetBindPara.Rows.Add(1)
+            dgvSetBindPara.Rows.Add(False, "", "", ColBindEdit.Image, My.Resources.Resources.GridDelete16, "")
             Dim drRow As DataGridViewRow = dgvSetBindPara.Rows(dgvSetBindPara.Rows.Count - 1)
             drRow.Cells("ColBindLocName").Value = dr("LOCATIONNAMETHAI").ToString
             ' Only the exact text "Yes" counts as automatic binding; any other value, including

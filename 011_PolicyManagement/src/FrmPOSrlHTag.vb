@@ -187,7 +187,7 @@ Public Class FrmPOSrlHTag
         Next
 
         For Each row In rowsIndicator.Rows
-            dgvHIndicator.Rows.Add(1)
+            dgvHIndicator.Rows.Add(False, "", "", "", ColHIEdit.Image, ColHIDel.Image)
             With dgvHIndicator.Rows(dgvHIndicator.Rows.Count - 1)
                 .Cells("ColHINo").Value = row.Item("indicatorno").ToString
                 .Cells("ColHICode").Value = row.Item("indicatorcode").ToString
@@ -248,7 +248,7 @@ Public Class FrmPOSrlHTag
         Next
 
         For Each row In rowsSubfield.Rows
-            dgvHSubfield.Rows.Add(1)
+            dgvHSubfield.Rows.Add(False, "", "", "", ColHSEdit.Image, ColHSDel.Image)
             With dgvHSubfield.Rows(dgvHSubfield.Rows.Count - 1)
                 .Cells("ColHSID").Value = row.Item("subfield").ToString
                 .Cells("ColHSDesc").Value = row.Item("description").ToString
