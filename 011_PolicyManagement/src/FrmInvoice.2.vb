@@ -428,7 +428,7 @@ Partial Public Class FrmInvoice
             MessageBox.Show("กรุณาระบุค่าความกว้างกระดาษ")
             txtSlipWidth.Select()
             Exit Sub
-        Else
+        ElseIf SaveCopyFirst() Then
             SaveAndDisplay()
         End If
     End Sub

@@ -94,7 +94,9 @@ Partial Public Class FrmInvoice
         Else
             Dim strConfirm As String = getMessage("ท่านต้องการลบข้อความจำนวน {0} รายการใช่หรือไม่", ls.Count)
             Dim results As DialogResult = MessageBox.Show(strConfirm, "", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-            If results = Windows.Forms.DialogResult.Yes Then
+            Dim copying As Boolean = (openMode = BelsaVik.OpenMode.Add)
+            If results = Windows.Forms.DialogResult.Yes AndAlso SaveCopyFirst() Then
+                If copying Then ls = ls.ConvertAll(Function(id) dictTempid(id))
 
                 Dim db = New DbExecute
                 Dim conn As OracleConnection = Nothing

@@ -43,14 +43,23 @@ Partial Public Class FrmInvoice
         Return newImage
     End Function
 
+    ''' <summary>
+    ''' A copy (or a new template) is saved first, so that a line edited or deleted or the paper
+    ''' size saved in its dialog goes into it and not into the template it was made from; the
+    ''' source's line ids map to the copy's through dictTempid. False if it was not saved.
+    ''' </summary>
+    Function SaveCopyFirst() As Boolean
+        If openMode <> BelsaVik.OpenMode.Add Then Return True
+        Dim source As String = invdtemplateid
+        tsbSave_Click(Nothing, EventArgs.Empty)
+        Return invdtemplateid <> source
+    End Function
+
     Function AddnewSave() As Boolean
         AddnewSave = False
-        ' A copy (or a new template) is saved first, so that its line is written into it and not
-        ' into the template it was made from; the line's id becomes the copy's.
+        ' A copy is saved first, and the edited line's id becomes the copy's.
         If openMode = BelsaVik.OpenMode.Add Then
-            Dim source As String = invdtemplateid
-            tsbSave_Click(Nothing, EventArgs.Empty)
-            If invdtemplateid = source Then Return False
+            If Not SaveCopyFirst() Then Return False
             If txtaddname.Tag.ToString <> "" Then txtaddname.Tag = dictTempid(txtaddname.Tag.ToString)
         End If
         Dim db As New DbExecute

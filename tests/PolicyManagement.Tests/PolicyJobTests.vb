@@ -358,6 +358,35 @@ Partial Public Class PolicyJobTests
     End Sub
 
     <Fact>
+    Public Sub M11_ALineDeletedOrThePaperSavedInTheCopyDialogGoesToTheCopy()
+        Dim source = Scalar("select min(cirinvdtempid) from lib_cirinvdtemplate")
+        ' A template's lines and paper width, e.g. 7|300.
+        Dim shape = "select count(*)||'|'||max(round(t.papersize)) from lib_cirinvdtemplate t join lib_cirinvdtempdata d on d.cirinvdtempid=t.cirinvdtempid where t.cirinvdtempid=:t"
+        Dim kept = Scalar(shape, New SQLParam(":t", source)).Split("|"c)
+        For Each paper In {False, True}
+            Dim copy As New PolicyManagement.FrmInvoice(BelsaVik.OpenMode.NewMode, source)
+            copy.Show()
+            Application.DoEvents()
+            If paper Then
+                Session.Find(Of TextBox)(copy, "txtSlipWidth").Text = "9"
+                Session.Answering("OK", Sub() Session.Find(Of Button)(copy, "btnSavePaperSize").PerformClick())
+            Else
+                ' Only a hidden line is deleted: the line ticked, its label hidden in the layout and
+                ' the line deleted before the copy is saved.
+                Dim grid = Session.Find(Of DataGridView)(copy, "dgvData")
+                grid.Rows(1).Cells("ChkData").Value = True
+                Session.Raise(copy, "Label_Click", Session.Find(Of Label)(copy, CStr(grid.Rows(1).Cells("colINVTEMPDATAID").Value)), EventArgs.Empty)
+                Item(copy, "btnDelete").PerformClick()
+                Session.Answering("Yes", Sub() Item(copy, "tsbdel").PerformClick())
+            End If
+            copy.Close()
+            Dim id = Scalar("select max(cirinvdtempid) from lib_cirinvdtemplate where ownerofficer is not null")
+            Assert.Equal(If(paper, kept(0) & "|340", (CInt(kept(0)) - 1) & "|" & kept(1)), Scalar(shape, New SQLParam(":t", id)))
+        Next
+        Assert.Equal(String.Join("|", kept), Scalar(shape, New SQLParam(":t", source)))
+    End Sub
+
+    <Fact>
     Public Sub M12_OnlyTheChosenDeliveryFeeIsActive()
         Dim form = Open("mnuDDPolicy")
         Session.Find(Of TabControl)(form, "TabControl1").SelectedTab = Session.Find(Of TabPage)(form, "tpFee")
