@@ -88,7 +88,8 @@ Partial Class UcVendorStatistic
         '
         'cmblocation
         '
-        Me.TableLayoutPanel19.SetColumnSpan(Me.cmblocation, 5)
+        ' One column: under Mono a box spanning auto-sized columns gives them no width.
+        Me.TableLayoutPanel19.SetColumnSpan(Me.cmblocation, 1)
         Me.cmblocation.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         resources.ApplyResources(Me.cmblocation, "cmblocation")
         Me.cmblocation.ForeColor = System.Drawing.SystemColors.WindowText
