@@ -195,6 +195,14 @@ Public Class FrmCreateClaimDoc
                         cmd.ExecuteNonQuery()
                     Next
 
+                    ' The order is marked claimed, so it leaves the overdue list (QueryClaim keeps
+                    ' orders whose claimflag is null).
+                    strSQL = "UPDATE LIB_ACQORDER SET CLAIMFLAG=1 WHERE ORDERID=:ORDERID"
+                    cmd.CommandText = strSQL
+                    cmd.Parameters.Clear()
+                    cmd.Parameters.Add(New OracleParameter("ORDERID", _ORDERID))
+                    cmd.ExecuteNonQuery()
+
                     trans.Commit()
                     .CloseConn(Nothing)
                     Return True

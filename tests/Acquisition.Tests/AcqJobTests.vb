@@ -224,12 +224,15 @@ Public Class AcqJobTests
         Dim asked = Run("Yes", Sub() Session.Raise(claims, "CreateClaim", Nothing, EventArgs.Empty), tickAll)
         Assert.True(Scalar("select count(*) from lib_acqclaimitem c join lib_acqitem i on c.acqitemid = i.acqitemid where i.acqbibid = :b", New SQLParam(":b", acqbibid)) = "2", String.Join(" | ", asked))
         Assert.True(editable AndAlso asked.Where(Function(m) m = "ยืนยันการออกใบทวงหรือไม่").Count = 1, String.Join(" | ", asked))
+        Dim listed = Function(page As UserControl) Field(Of DataGridView)(page, "dgvList").Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(DirectCast(r.DataBoundItem, DataRowView)("orderid"))).ToList
+        ' Claimed, the order leaves the overdue list.
+        Assert.DoesNotContain(orderid, listed(claims))
         form.Close()
-        ' Its copies received, the order leaves the overdue list.
+        ' Unclaimed again, its copies received, the order leaves the overdue list too.
+        db.Execute("update lib_acqorder set claimflag = null where orderid = :o", New SQLParam(":o", orderid))
         ReceiveTitle(acqbibid, "RC006")
         form = Open("claim")
-        Dim listed = Field(Of DataGridView)(Field(Of UserControl)(form, "ucResource"), "dgvList").Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(DirectCast(r.DataBoundItem, DataRowView)("orderid")))
-        Assert.DoesNotContain(orderid, listed)
+        Assert.DoesNotContain(orderid, listed(Field(Of UserControl)(form, "ucResource")))
         form.Close()
     End Sub
 
