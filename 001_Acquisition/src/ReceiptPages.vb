@@ -32,7 +32,7 @@ Public Class UcReceiptOrderHistory
 
     Protected Overrides Function QueryList(ByVal keyword As String) As DataTable
         Dim dt As DataTable = New DbExecute().GetRows("select e.excno, max(e.excdate) as excdate, iv.invid, iv.invcode, iv.invdate, nvl(v.vdnameth, v.vdnameeng) as vdname," &
-            " count(e.acqitemid) as qty, sum(e.price) as total from lib_acqexamine e, lib_acqinvoice iv, lib_acqvendor v where e.invid = iv.invid and iv.vdid = v.vdid" &
+            " count(e.acqitemid) as qty, sum(e.price) as total from lib_acqexamine e, lib_acqinvoice iv, lib_acqitem i, lib_acqvendor v where e.invid = iv.invid and e.acqitemid = i.acqitemid and i.vdid = v.vdid" &
             " group by e.excno, iv.invid, iv.invcode, iv.invdate, v.vdnameth, v.vdnameeng order by max(e.excdate) desc")
         Return Filter(dt, keyword, "excno", "invcode", "vdname")
     End Function

@@ -152,15 +152,16 @@ Public Class AcqJobTests
         Return acqbibid
     End Function
 
-    ''' <summary>Receives the ordered copies of the title (all, or copies) on one receipt (A14); returns the messages.</summary>
-    Private Function ReceiveTitle(acqbibid As String, receiptNo As String, Optional copies As String = Nothing) As List(Of String)
+    ''' <summary>Receives the ordered copies of the title (all, or copies) on one receipt, picked by vendor 2 or by order (A14); returns the messages.</summary>
+    Private Function ReceiveTitle(acqbibid As String, receiptNo As String, Optional copies As String = Nothing, Optional orderid As String = Nothing) As List(Of String)
         Dim form = Open("receipt")
         Dim recp = Field(Of UserControl)(form, "recp1")
         Dim grid = Field(Of DataGridView)(recp, "DgvReceipt")
         Dim asked = Run("OK", Sub() Session.Raise(recp, "btnAdd_Click", Nothing, EventArgs.Empty))
-        ' The vendor's ordered copies.
-        Global.Acquisition.ComboValue.SelectValue(Field(Of ComboBox)(recp, "cmbVendor"), 2)
-        asked.AddRange(Run("OK", Sub() Session.Raise(recp, "cmbVendor_SelectionChangeCommitted", Nothing, EventArgs.Empty)))
+        ' The vendor's (or the order's) ordered copies.
+        Dim pick = If(orderid Is Nothing, "cmbVendor", "cmbPO")
+        Global.Acquisition.ComboValue.SelectValue(Field(Of ComboBox)(recp, pick), If(orderid, "2"))
+        asked.AddRange(Run("OK", Sub() Session.Raise(recp, pick & "_SelectionChangeCommitted", Nothing, EventArgs.Empty)))
         Tick(grid, "Colacqbibid", acqbibid)
         If copies IsNot Nothing Then grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Colacqbibid").Value) = acqbibid).Cells("ColrecpQty").Value = copies
         asked.AddRange(Run("OK", Sub() Session.Raise(recp, "btnAdd_Click", Nothing, EventArgs.Empty)))
@@ -401,7 +402,8 @@ Public Class AcqJobTests
     <Fact>
     Public Sub A14_OrderedCopiesReceivedOnTheirReceiptAndCharged()
         Dim acqbibid = OrderTitle("8")
-        Dim asked = ReceiveTitle(acqbibid, "RC001")
+        Dim orderid = Scalar("select max(o.orderid) from lib_acqorderitem o join lib_acqitem i on o.acqitemid = i.acqitemid where i.acqbibid = :b", New SQLParam(":b", acqbibid))
+        Dim asked = ReceiveTitle(acqbibid, "RC001", orderid:=orderid)
         Assert.True(asked.Take(2).SequenceEqual({"เลือกทรัพยากรที่ต้องการบันทึกผลการตรวจรับ", "โปรดระบุเลขที่ใบตรวจรับ"}), String.Join(" | ", asked))
         Assert.True(Scalar("select count(*) from lib_acqexamine e join lib_acqitem i on e.acqitemid = i.acqitemid where e.excno = 'RC001' and i.acqbibid = :b and i.processid = 602", New SQLParam(":b", acqbibid)) = "1", String.Join(" | ", asked))
         ' The copy's invoice price (shown as 2,400.00) is recorded and charged to the budget.
@@ -412,7 +414,10 @@ Public Class AcqJobTests
         Assert.True(Scalar("select count(*) from lib_acqtransaction where tstypeid in (16, 17) and acqtstdocno = 'RC001'") = "2", String.Join(" | ", asked))
         ' The receipt prints from its history with the screen's inspection team.
         Dim history = New Global.Acquisition.UcReceiptOrderHistory
-        Choose(Field(Of DataGridView)(history, "dgvList"), "excno", "RC001")
+        Dim receipts = Field(Of DataGridView)(history, "dgvList")
+        Choose(receipts, "excno", "RC001")
+        ' Picked by its order, the receipt shows the order's vendor (it showed vendor 0, ไม่ระบุ).
+        Assert.Equal("สำนักพิมพ์มหาวิทยาลัย", Convert.ToString(DirectCast(receipts.CurrentRow.DataBoundItem, DataRowView)("vdname")))
         Assert.Equal({"FrmShowDocument", "FrmPrintDialog"}, Run("OK", Sub() Session.Raise(history, "PrintReceipt", Nothing, EventArgs.Empty)))
     End Sub
 
