@@ -446,7 +446,7 @@ Partial Public Class UcManageRegister
     ''' Shows the chosen serial's fields in the detail panel.
     ''' </summary>
     Private Sub dgvSuggestion_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dgvSuggestion.SelectionChanged
-        If dgvSuggestion.CurrentRow Is Nothing OrElse SGDT Is Nothing Then Exit Sub
+        If dgvSuggestion.CurrentRow Is Nothing OrElse SGDT Is Nothing OrElse CStr(dgvSuggestion.CurrentRow.Cells("ColACQBIBID").Value) = "" Then Exit Sub
         ACQBIBID = dgvSuggestion.CurrentRow.Cells("ColACQBIBID").Value.ToString
         For Each row As DataRow In SGDT.Select("acqbibid = " & ACQBIBID)
             txtTitle.Text = Cell(row, "title") : txtISSN.Text = Cell(row, "isbn", "issn")
@@ -486,7 +486,13 @@ Partial Public Class UcManageRegister
         Dim docname As String = If(LocalSettings.Default.SysCulture.ToString = "en", "register-EN", "register-TH")
         Dim dt As DataTable = objDoc.GetDocument("register", docname, True, ids, "", CInt(status), "", acqSort.Defaultvalue)
         Dim frm As New FrmShowDocument(dt, FrmShowDocument.Doc.JRegister)
-        If frm.ShowDialog = DialogResult.OK Then tsbRefresh_Click(sender, e)
+        If frm.ShowDialog <> DialogResult.OK Then Exit Sub
+        ' Sent: the serials wait for their membership (901, UcManageMember), as a renewal letter moves its serial to 905.
+        Dim db As New Database.DbExecute
+        For Each id As String In ids.Split(","c)
+            db.Execute("update lib_acqitem set processid = 901 where acqitemid = :acqitemid", New Database.SQLParam(":acqitemid", id))
+        Next
+        tsbRefresh_Click(sender, e)
     End Sub
 
     Private Sub btnNoAcq_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnNoAcq.Click

@@ -287,6 +287,24 @@ Public Class AcqJobTests
     End Sub
 
     <Fact>
+    Public Sub A25_SubscriptionLetterPrintedSendsTheSerialToItsMembership()
+        ' The seeded journal waits for its letter (900), paid in cash, while the subscriptions page loads its rows.
+        db.Execute("update lib_acqitem set processid = 900 where acqitemid = 900")
+        db.Execute("update lib_acqsrlregister set paytypeid = 0 where regid = 900")
+        Try
+            Dim form = Open("srlMember")
+            Dim page = Field(Of UserControl)(form, "objMnRegister")
+            Tick(Field(Of DataGridView)(page, "dgvSuggestion"), "ColACQBIBID", "900")
+            Dim asked = Run("OK", Sub() Session.Raise(page, "tsbPrint_Click", Nothing, EventArgs.Empty))
+            Assert.True(Scalar("select processid from lib_acqitem where acqitemid = 900") = "901", String.Join(" | ", asked))
+            form.Close()
+        Finally
+            db.Execute("update lib_acqitem set processid = 902 where acqitemid = 900")
+            db.Execute("update lib_acqsrlregister set paytypeid = null where regid = 900")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub A03_KeywordFindsTheSuggestionAndTheCatalogueRecord()
         Dim form = Open("ResourceRecord")
         Dim asked = Session.Answering("OK", Sub() Session.Raise(form, "btSearch_Click", Nothing, EventArgs.Empty))
