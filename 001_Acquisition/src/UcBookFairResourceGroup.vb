@@ -189,6 +189,8 @@ Public Class UcBookFairResourceGroup
                         Next
                     End If
                 End With
+                ' Mono raised SelectionChanged before the rows' values were set: the current row's title is read now.
+                dgvSuggestion_SelectionChanged(Nothing, EventArgs.Empty)
             End If
 
             'แสดง pageฺBottom
@@ -440,6 +442,7 @@ Public Class UcBookFairResourceGroup
     ''' buy actions use.
     ''' </summary>
     Private Sub dgvSuggestion_SelectionChanged(sender As Object, e As EventArgs) Handles dgvSuggestion.SelectionChanged
+        If dgvSuggestion.CurrentRow Is Nothing OrElse Disposing OrElse CStr(dgvSuggestion.CurrentRow.Cells("ColACQBIBID").Value) = "" Then Return
         _ACQBIBID = dgvSuggestion.CurrentRow.Cells("ColACQBIBID").Value.ToString
         Load_Detail(_ACQBIBID)
     End Sub

@@ -294,7 +294,7 @@ Public Class UcOrderBookFair
         End Try
     End Sub
     Private Sub dgvPO_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvPO.SelectionChanged
-        If dgvPO.CurrentRow Is Nothing Then
+        If dgvPO.CurrentRow Is Nothing OrElse Disposing Then
             Exit Sub
         End If
         _BOOKSHOP = dgvPO.CurrentRow.Cells("Colbookshopid").Value.ToString

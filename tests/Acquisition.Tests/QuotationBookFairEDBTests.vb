@@ -366,6 +366,8 @@ Public Class QuotationBookFairEDBTests
         Assert.IsType(Of Global.Acquisition.FrmBookFair)(form)
         Dim fair = Page(form, "TabControl1", 0)
         Dim titles = Session.Find(Of DataGridView)(fair, "dgvSuggestion")
+        ' Listed again by a search: no "06.212.4.1 Object reference not set" and no blank row.
+        Assert.Empty(Run("OK", Sub() Session.Raise(fair, "btnSearch_Click", Nothing, EventArgs.Empty)))
         Dim title = titles.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColACQBIBID").Value) = acqbibid)
         titles.CurrentCell = title.Cells("ColNo")
         ' The shop is asked for its price in a printed request.
