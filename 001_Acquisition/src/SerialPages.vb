@@ -81,7 +81,7 @@ Public Class UcCancelExtendHistory
 End Class
 
 ''' <summary>
-''' The current serial subscriptions: Cancel ends the chosen one today (memberflag 0).
+''' The current serial subscriptions: Cancel ends the ticked ones today (memberflag 0).
 ''' </summary>
 Public Class UcSerialCancel
     Inherits UcCancelExtendHistory
@@ -93,11 +93,14 @@ Public Class UcSerialCancel
     End Sub
 
     Private Sub CancelMember(ByVal sender As Object, ByVal e As EventArgs)
-        If Current Is Nothing OrElse Not Confirm("ยืนยันการยกเลิกการเป็นสมาชิกวารสารหรือไม่") Then Exit Sub
+        Dim ids As String = CheckedIds("scrpid", "เลือกรายการที่ต้องการยกเลิกการออกใบสมัครสมาชิก")
+        If ids = "" OrElse Not Confirm("ยืนยันการยกเลิกการเป็นสมาชิกวารสารหรือไม่") Then Exit Sub
         Dim db As New DbExecute
-        db.Execute("update lib_acqsrlsubscription set memberflag = 0, enddate = :enddate where scrpid = :scrpid",
-                   New SQLParam(":enddate", BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True)), New SQLParam(":scrpid", Current("scrpid").ToString))
-        If db.GetError <> "" Then MessageBox.Show(db.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        For Each id As String In ids.Split(","c)
+            db.Execute("update lib_acqsrlsubscription set memberflag = 0, enddate = :enddate where scrpid = :scrpid",
+                       New SQLParam(":enddate", BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True)), New SQLParam(":scrpid", id))
+            If db.GetError <> "" Then MessageBox.Show(db.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning) : Exit For
+        Next
         Reload()
     End Sub
 End Class

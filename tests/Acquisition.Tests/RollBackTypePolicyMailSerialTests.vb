@@ -183,18 +183,23 @@ Public Class RollBackTypePolicyMailSerialTests
     End Function
 
     <Fact>
-    Public Sub A27_SubscriptionCancelledTodayOnceConfirmed()
+    Public Sub A27_TickedSubscriptionsCancelledTodayOnceConfirmed()
+        ' A second subscription of the journal, as a renewal records it.
+        db.Execute("insert into lib_acqsrlsubscription (scrpid, regid, memberno, invoiceno, dateentered, officerid, memberflag, vdid, enddate, locationid, isfirstregis) values (990, 900, 'M2570-990', 'INV2570-990', '25700101', 1, 1, 2, '25701231', 1, 1)")
         Dim form = Open("srlCancel")
         Dim tabs = Inner(Of TabControl)(form)
         Dim page = tabs.TabPages(0).Controls(0)
         Dim grid = Field(Of DataGridView)(page, "dgvList")
-        Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("title").Value) = "Journal of Library Science")
-        grid.CurrentCell = row.Cells("title")
-        Dim asked = Run("No", Sub() Session.Raise(page, "CancelMember", Nothing, EventArgs.Empty))
-        Assert.Equal(1, asked.Count)
-        Assert.Equal("1", Scalar("select memberflag from lib_acqsrlsubscription where scrpid = 900"))
+        grid.CurrentCell = grid.Rows(0).Cells("title")
+        ' None ticked: the choice is asked for, not the confirmation.
+        Dim asked = Run("Yes", Sub() Session.Raise(page, "CancelMember", Nothing, EventArgs.Empty))
+        Assert.Equal({"เลือกรายการที่ต้องการยกเลิกการออกใบสมัครสมาชิก"}, asked)
+        Assert.Equal("2", Scalar("select count(*) from lib_acqsrlsubscription where scrpid in (900, 990) and memberflag = 1"))
+        For Each row As DataGridViewRow In grid.Rows
+            row.Cells("ColCheck").Value = True
+        Next
         Run("Yes", Sub() Session.Raise(page, "CancelMember", Nothing, EventArgs.Empty))
-        Assert.Equal("0|" & BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True), Scalar("select memberflag || '|' || enddate from lib_acqsrlsubscription where scrpid = 900"))
+        Assert.Equal("2", Scalar("select count(*) from lib_acqsrlsubscription where scrpid in (900, 990) and memberflag = 0 and enddate = :d", New SQLParam(":d", BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True))))
         Assert.Equal(0, grid.Rows.Count)
         tabs.SelectedIndex = 1
         Dim cancelled = Field(Of DataGridView)(tabs.TabPages(1).Controls(0), "dgvList")
