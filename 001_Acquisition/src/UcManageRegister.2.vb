@@ -484,7 +484,13 @@ Partial Public Class UcManageRegister
             Exit Sub
         End If
         Dim docname As String = If(LocalSettings.Default.SysCulture.ToString = "en", "register-EN", "register-TH")
-        Dim dt As DataTable = objDoc.GetDocument("register", docname, True, ids, "", CInt(status), "", acqSort.Defaultvalue)
+        ' The letter's query takes one serial (acqbibid); each ticked serial's rows join the one letter.
+        Dim dt As DataTable = Nothing
+        For Each row As DataGridViewRow In dgvSuggestion.Rows
+            If Not CBool(row.Cells("ColCheck").Value) Then Continue For
+            Dim one As DataTable = objDoc.GetDocument("register", docname, True, row.Cells("ColACQBIBID").Value.ToString, "", CInt(status), "", acqSort.Defaultvalue)
+            If dt Is Nothing Then dt = one Else If one IsNot Nothing Then dt.Merge(one)
+        Next
         Dim frm As New FrmShowDocument(dt, FrmShowDocument.Doc.JRegister)
         If frm.ShowDialog <> DialogResult.OK Then Exit Sub
         ' Sent: the serials wait for their membership (901, UcManageMember), as a renewal letter moves its serial to 905.

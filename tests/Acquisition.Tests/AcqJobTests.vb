@@ -335,14 +335,30 @@ Public Class AcqJobTests
         ' The seeded journal waits for its letter (900), paid in cash, while the subscriptions page loads its rows.
         db.Execute("update lib_acqitem set processid = 900 where acqitemid = 900")
         db.Execute("update lib_acqsrlregister set paytypeid = 0 where regid = 900")
+        ' A second journal (990) waits beside it: one letter for both.
+        For Each t In {"lib_acqbib", "lib_acqitem", "lib_acqsrlregister"}
+            db.Execute("create table t25 as select * from " & t & " where acqbibid = 900")
+            db.Execute("update t25 set acqbibid = 990" & If(t = "lib_acqbib", "", ", acqitemid = 990") & If(t = "lib_acqsrlregister", ", regid = 990", ""))
+            db.Execute("insert into " & t & " select * from t25")
+            db.Execute("drop table t25")
+        Next
         Try
             Dim form = Open("srlMember")
             Dim page = Field(Of UserControl)(form, "objMnRegister")
-            Tick(Field(Of DataGridView)(page, "dgvSuggestion"), "ColACQBIBID", "900")
-            Dim asked = Run("OK", Sub() Session.Raise(page, "tsbPrint_Click", Nothing, EventArgs.Empty))
-            Assert.True(Scalar("select processid from lib_acqitem where acqitemid = 900") = "901", String.Join(" | ", asked))
+            Tick(Field(Of DataGridView)(page, "dgvSuggestion"), "ColACQBIBID", "900", "990")
+            Dim rows = 0
+            Dim letter = New Dictionary(Of String, Action(Of Form)) From {{"FrmShowDocument", Sub(d)
+                                                                                             rows = Field(Of Object)(d, "ReportViewer1").LocalReport.DataSources(0).Value.Rows.Count
+                                                                                             d.DialogResult = DialogResult.OK
+                                                                                         End Sub}}
+            Dim asked = Run("OK", Sub() Session.Raise(page, "tsbPrint_Click", Nothing, EventArgs.Empty), letter)
+            Assert.Equal(2, rows)
+            Assert.True(Scalar("select count(*) from lib_acqitem where acqitemid in (900, 990) and processid = 901") = "2", String.Join(" | ", asked))
             form.Close()
         Finally
+            For Each t In {"lib_acqsrlregister", "lib_acqitem", "lib_acqbib"}
+                db.Execute("delete from " & t & " where acqbibid = 990")
+            Next
             db.Execute("update lib_acqitem set processid = 902 where acqitemid = 900")
             db.Execute("update lib_acqsrlregister set paytypeid = null where regid = 900")
         End Try
