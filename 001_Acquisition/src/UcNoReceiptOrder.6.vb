@@ -99,6 +99,7 @@ Partial Public Class UcNoReceiptOrder
             Exit Sub
         End If
         AcqItemList = ""
+        rList.Clear()
         For Each d As String In List
             AcqItemList &= d.ToString & ","
         Next

@@ -152,9 +152,12 @@ Public Class AcqJobTests
         Return acqbibid
     End Function
 
-    ''' <summary>Receives the ordered copies of the title (all, or copies) on one receipt (A14); returns the messages.</summary>
-    Private Function ReceiveTitle(acqbibid As String, receiptNo As String, Optional copies As String = Nothing) As List(Of String)
-        Dim form = Open("receipt")
+    ''' <summary>The amounts the budget-cut dialogs showed after each receipt.</summary>
+    Private ReadOnly cuts As New List(Of String)
+
+    ''' <summary>Receives the ordered copies of the title (all, or copies) on one receipt (A14), on the receipt screen given or a new one; returns the messages.</summary>
+    Private Function ReceiveTitle(acqbibid As String, receiptNo As String, Optional copies As String = Nothing, Optional screen As Form = Nothing) As List(Of String)
+        Dim form = If(screen, Open("receipt"))
         Dim recp = Field(Of UserControl)(form, "recp1")
         Dim grid = Field(Of DataGridView)(recp, "DgvReceipt")
         Dim asked = Run("OK", Sub() Session.Raise(recp, "btnAdd_Click", Nothing, EventArgs.Empty))
@@ -170,9 +173,13 @@ Public Class AcqJobTests
         Dim extra = New Dictionary(Of String, Action(Of Form)) From {{"DlgAddReceipt", Sub(d)
                                                                                           Field(Of TextBox)(d, "txtTotalMoney").Text = "50"
                                                                                           Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
-                                                                                      End Sub}}
+                                                                                      End Sub},
+                                                          {"DlgBudgetDetailForCut", Sub(d)
+                                                                                        cuts.Add(CStr(Field(Of DataGridView)(d, "dgvBudget").Rows(0).Cells(2).Value))
+                                                                                        d.DialogResult = DialogResult.OK
+                                                                                    End Sub}}
         asked.AddRange(Run("Yes", Sub() Session.Raise(recp, "btnAdd_Click", Nothing, EventArgs.Empty), extra))
-        form.Close()
+        If screen Is Nothing Then form.Close()
         Return asked
     End Function
 
@@ -418,8 +425,15 @@ Public Class AcqJobTests
 
     <Fact>
     Public Sub A14_OrderedCopiesReceivedOnTheirReceiptAndCharged()
+        db.Execute("insert into lib_acqsuggestion (sgid, sgtitle, sgauthor, sgisbn, sgpublisher, sgyear, sgedition, sgquantity, sgprice, sgnetprice, sgreason, sgdate, sgtime, sgstatus, confirmflag, sgrepeatflag, suggestuserid, locationid, mattypeid, mediatype, langcode, prioid, upid, unit) values (33, 'การอ่านเชิงวิเคราะห์', 'ผู้แต่ง', '', 2, '2568', '1', 1, 880, 880, 'อ่านประกอบ', '25691220', '100000', 1, 1, 0, 2001, 1, 1, 0, 'tha', 3, 1, 'เล่ม')")
         Dim acqbibid = OrderTitle("8")
-        Dim asked = ReceiveTitle(acqbibid, "RC001")
+        Dim other = OrderTitle("33")
+        Dim screen = Open("receipt")
+        Dim asked = ReceiveTitle(acqbibid, "RC001", screen:=screen)
+        ' A second receipt on the same screen shows its own copy's cut alone (it added the first's 2,400).
+        ReceiveTitle(other, "RC007", screen:=screen)
+        screen.Close()
+        Assert.Equal({"2,400.00", "880.00"}, cuts)
         Assert.True(asked.Take(2).SequenceEqual({"เลือกทรัพยากรที่ต้องการบันทึกผลการตรวจรับ", "โปรดระบุเลขที่ใบตรวจรับ"}), String.Join(" | ", asked))
         Assert.True(Scalar("select count(*) from lib_acqexamine e join lib_acqitem i on e.acqitemid = i.acqitemid where e.excno = 'RC001' and i.acqbibid = :b and i.processid = 602", New SQLParam(":b", acqbibid)) = "1", String.Join(" | ", asked))
         ' The copy's invoice price (shown as 2,400.00) is recorded and charged to the budget.
