@@ -49,3 +49,9 @@ insert into lib_acqdocumenttemplate (docid, docabb, docname, doctype, language, 
  (111, 'transfer-TH', 'ใบโอนงบประมาณ', 2, 'tha', 1, 'การโอนงบประมาณ', 'ห้องสมุดขอแจ้งการโอนงบประมาณระหว่างหน่วยงานตามรายการนี้', 'ขอแสดงความนับถือ', 'ผู้อำนวยการห้องสมุด', 'ผู้อำนวยการห้องสมุด', '02-000-0000', '02-000-0001'),
  (112, 'transfer-EN', 'ใบโอนงบประมาณ', 1, 'en', 1, 'Budget transfer', 'The library transfers the budget between the units listed below.', 'Yours sincerely', 'Library Director', 'Library Director', '02-000-0000', '02-000-0001'),
  (113, 'transfer-EN', 'ใบโอนงบประมาณ', 2, 'en', 1, 'Budget transfer', 'The library transfers the budget between the units listed below.', 'Yours sincerely', 'Library Director', 'Library Director', '02-000-0000', '02-000-0001');
+-- The budget lending document (M19), in the same way.
+insert into lib_acqdocumenttemplate (docid, docabb, docname, doctype, language, locationid, subject, "body", footer, patron, position, tel, fax) values
+ (114, 'borrow-TH', 'ใบยืมงบประมาณ', 1, 'tha', 1, 'การยืมงบประมาณ', 'ห้องสมุดขอแจ้งการยืมงบประมาณระหว่างหน่วยงานตามรายการนี้', 'ขอแสดงความนับถือ', 'ผู้อำนวยการห้องสมุด', 'ผู้อำนวยการห้องสมุด', '02-000-0000', '02-000-0001'),
+ (115, 'borrow-TH', 'ใบยืมงบประมาณ', 2, 'tha', 1, 'การยืมงบประมาณ', 'ห้องสมุดขอแจ้งการยืมงบประมาณระหว่างหน่วยงานตามรายการนี้', 'ขอแสดงความนับถือ', 'ผู้อำนวยการห้องสมุด', 'ผู้อำนวยการห้องสมุด', '02-000-0000', '02-000-0001'),
+ (116, 'borrow-EN', 'ใบยืมงบประมาณ', 1, 'en', 1, 'Budget lending', 'The library lends the budget between the units listed below.', 'Yours sincerely', 'Library Director', 'Library Director', '02-000-0000', '02-000-0001'),
+ (117, 'borrow-EN', 'ใบยืมงบประมาณ', 2, 'en', 1, 'Budget lending', 'The library lends the budget between the units listed below.', 'Yours sincerely', 'Library Director', 'Library Director', '02-000-0000', '02-000-0001');

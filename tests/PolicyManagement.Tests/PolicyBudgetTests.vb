@@ -125,4 +125,14 @@ Partial Public Class PolicyJobTests
         Assert.Equal("21cm|1|True|" & receiver, printed)
         form.Close()
     End Sub
+
+    <Fact>
+    Public Sub M19_TheLendingDocumentCarriesItsTemplateAndTheLenderAndBorrower()
+        ' A borrowing as the lend dialog saves it: the unit it was opened on (1) lends to the unit picked (2).
+        db.Execute("insert into lib_acqborrowing (borid, borcode, borrower, lender, bordate, bortime, boramount, borstatus, bortype, officerid, payflag) values (901, '000901', 2, 1, '25691215', '100000', 1500, 0, 1, 1, 0)")
+        Dim policy As New PolicyManagement.AcqPolicy
+        Dim doc = policy.GetDocument("borrow", "borrow-TH", True, "901", "", 0).Rows(0)
+        Assert.Equal("การยืมงบประมาณ|ขอแสดงความนับถือ|" & policy.GetBudgetName("1") & "|" & policy.GetBudgetName("2"),
+                     String.Join("|", doc("subject"), doc("footer"), doc("fromname"), doc("toname")))
+    End Sub
 End Class
