@@ -136,13 +136,25 @@ namespace Microsoft.Reporting.WinForms
             if (excess > 0)
                 for (int c = 0; c < n; c++)
                     widths[c] -= Math.Max(0, widths[c] - 60) * Math.Min(1, excess / Math.Max(1, spare));
-            var header = MakeRow(table.Columns.Cast<object>().ToArray(), new Image[n], widths, CaptionFont, Brushes.Gainsboro);
-            _rows.Add(header);
-            foreach (var r in table.Rows)
+            // Still too wide (many columns): the columns go in groups that fit the page, one under
+            // another, each with its own header.
+            for (int first = 0; first < n; )
             {
-                var row = MakeRow(r, images[r], widths, TextFont, null);
-                row.Header = header;
-                _rows.Add(row);
+                int last = first;
+                float sum = widths[first];
+                while (last + 1 < n && sum + widths[last + 1] <= ContentWidth) sum += widths[++last];
+                int from = first, count = last - first + 1;
+                Func<object[], object[]> part = a => a.Skip(from).Take(count).ToArray();
+                var w = widths.Skip(from).Take(count).ToArray();
+                var header = MakeRow(part(table.Columns.Cast<object>().ToArray()), new Image[count], w, CaptionFont, Brushes.Gainsboro);
+                _rows.Add(header);
+                foreach (var r in table.Rows)
+                {
+                    var row = MakeRow(part(r), images[r].Skip(from).Take(count).ToArray(), w, TextFont, null);
+                    row.Header = header;
+                    _rows.Add(row);
+                }
+                first = last + 1;
             }
         }
 
