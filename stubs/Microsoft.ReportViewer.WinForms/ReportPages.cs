@@ -44,7 +44,9 @@ namespace Microsoft.Reporting.WinForms
         private static readonly Font TextFont = new Font("Tahoma", 11.1f, GraphicsUnit.World);
         private const float Pad = 3;
         // Text is laid out in its column's width with no height limit: the rows are measured to
-        // fit it, and libgdiplus's printing drops a line whose box it finds too low.
+        // fit it, and libgdiplus's printing drops a line whose box it finds too low. A cell is
+        // measured at nine tenths of its width: scaled to the screen or printer, libgdiplus wraps
+        // a long text onto a line more than it measured at scale 1.
         private const float Unbounded = 10000;
 
         private readonly PageGeometry _page;
@@ -166,7 +168,7 @@ namespace Microsoft.Reporting.WinForms
                 var img = images[c];
                 float cellH = img != null
                     ? Math.Min(img.Height * 100f / Math.Max(1f, img.VerticalResolution), Math.Max(10, widths[c] - 2 * Pad) * img.Height / Math.Max(1f, img.Width))
-                    : _measure.MeasureString(Text(cells[c]), font, (int)Math.Max(1, widths[c] - 2 * Pad)).Height;
+                    : _measure.MeasureString(Text(cells[c]), font, (int)Math.Max(1, (widths[c] - 2 * Pad) * 0.9f)).Height;
                 h = Math.Max(h, cellH + 2 * Pad);
             }
             return new Row
