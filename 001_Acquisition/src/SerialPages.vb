@@ -96,9 +96,10 @@ Public Class UcSerialCancel
         Dim ids As String = CheckedIds("scrpid", "เลือกรายการที่ต้องการยกเลิกการออกใบสมัครสมาชิก")
         If ids = "" OrElse Not Confirm("ยืนยันการยกเลิกการเป็นสมาชิกวารสารหรือไม่") Then Exit Sub
         Dim db As New DbExecute
+        Dim today As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True)
         For Each id As String In ids.Split(","c)
             db.Execute("update lib_acqsrlsubscription set memberflag = 0, enddate = :enddate where scrpid = :scrpid",
-                       New SQLParam(":enddate", BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True)), New SQLParam(":scrpid", id))
+                       New SQLParam(":enddate", today), New SQLParam(":scrpid", id))
             If db.GetError <> "" Then MessageBox.Show(db.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning) : Exit For
         Next
         Reload()
