@@ -284,10 +284,10 @@ Public NotInheritable Class FrmItem
             ' cmbLocation_SelectedIndexChanged, which reloads the collection list for that
             ' location.
             cmbLocation.SelectedValue = LocalSettings.Default.CatDefaultLocation
-            If cmbLocation.SelectedValue Is Nothing Then cmbLocation.SelectedValue = Library.LibConfig.LocationID
+            If cmbLocation.SelectedValue Is Nothing Then cmbLocation.SelectedValue = CDec(Library.LibConfig.LocationID)
 
             cmbCurLocate.SelectedValue = LocalSettings.Default.CatDefaultCurrentLocation
-            If cmbCurLocate.SelectedValue Is Nothing Then cmbCurLocate.SelectedValue = Library.LibConfig.LocationID
+            If cmbCurLocate.SelectedValue Is Nothing Then cmbCurLocate.SelectedValue = CDec(Library.LibConfig.LocationID)
 
             cmbCollection.SelectedValue = LocalSettings.Default.CatDefaultCollection
             If cmbCollection.SelectedValue Is Nothing Then
@@ -335,6 +335,8 @@ Public NotInheritable Class FrmItem
             End If
             cmbCallNo.Text = drItem.Item("callno").ToString
 
+            ' The lists are selected by the row's own values, the NUMBER columns' Decimal: Mono's
+            ' ComboBox compares SelectedValue with the list's values unconverted.
             If drItem.Item("itemclassid").ToString = "" Then
                 cmbItemClass.SelectedValue = LocalSettings.Default.CatDefaultItemclass
                 If cmbItemClass.SelectedValue Is Nothing Then
@@ -343,21 +345,21 @@ Public NotInheritable Class FrmItem
             Else
                 ' Setting the class fires cmbItemClass_SelectedValueChanged, which reloads
                 ' nudMaxPolicy from lib_itemclass.
-                cmbItemClass.SelectedValue = drItem.Item("itemclassid").ToString
+                cmbItemClass.SelectedValue = drItem.Item("itemclassid")
             End If
 
             If drItem.Item("locationid").ToString = "" Then
                 cmbLocation.SelectedValue = LocalSettings.Default.CatDefaultLocation
-                If cmbLocation.SelectedValue Is Nothing Then cmbLocation.SelectedValue = Library.LibConfig.LocationID
+                If cmbLocation.SelectedValue Is Nothing Then cmbLocation.SelectedValue = CDec(Library.LibConfig.LocationID)
             Else
-                cmbLocation.SelectedValue = drItem.Item("locationid").ToString
+                cmbLocation.SelectedValue = drItem.Item("locationid")
             End If
 
             If drItem.Item("currentlocationid").ToString = "" Then
                 cmbCurLocate.SelectedValue = LocalSettings.Default.CatDefaultCurrentLocation
-                If cmbCurLocate.SelectedValue Is Nothing Then cmbCurLocate.SelectedValue = Library.LibConfig.LocationID
+                If cmbCurLocate.SelectedValue Is Nothing Then cmbCurLocate.SelectedValue = CDec(Library.LibConfig.LocationID)
             Else
-                cmbCurLocate.SelectedValue = drItem.Item("currentlocationid").ToString
+                cmbCurLocate.SelectedValue = drItem.Item("currentlocationid")
             End If
 
             ' This must come after the location lines above so the collection list already belongs
@@ -377,7 +379,7 @@ Public NotInheritable Class FrmItem
                     If cmbItemSource.Items.Count > 0 Then cmbItemSource.SelectedIndex = 0
                 End If
             Else
-                cmbItemSource.SelectedValue = drItem.Item("itemsourceid").ToString
+                cmbItemSource.SelectedValue = drItem.Item("itemsourceid")
             End If
 
 
@@ -388,7 +390,7 @@ Public NotInheritable Class FrmItem
                         If cmbItemStatus.Items.Count > 0 Then cmbItemStatus.SelectedIndex = 0
                     End If
                 Else
-                    cmbItemStatus.SelectedValue = drItem.Item("itemstatusid").ToString
+                    cmbItemStatus.SelectedValue = drItem.Item("itemstatusid")
                 End If
             Else
                 cmbItemStatus.SelectedValue = "181" '--> New book

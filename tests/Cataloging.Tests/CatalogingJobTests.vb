@@ -469,6 +469,25 @@ Public Class CatalogingJobTests
     End Sub
 
     <Fact>
+    Public Sub C12_SavedCopyOpensWithItsDatesAndListsAndSavesThemUnchanged()
+        Dim bibid As String = NewRecord("สำเนา " & Guid.NewGuid.ToString("N").Substring(0, 6))
+        SaveItem(bibid, "S" & bibid, "Z665 S5")
+        Dim item As New SQLParam(":i", Scalar("select itemid from lib_item where bibid=:b", New SQLParam(":b", bibid)))
+        db.Execute("update lib_item set itemclassid=2, locationid=2, currentlocationid=2, collectionid='2', itemstatusid=15, itemsourceid=3 where itemid=:i", item)
+        Dim values As String = "select itemclassid||','||locationid||','||currentlocationid||','||collectionid||','||itemstatusid||','||itemsourceid from lib_item where itemid=:i"
+        Using f As New Cataloging.FrmItem(bibid, item.getValue, BelsaVik.OpenMode.Edit)
+            ' Shown, as the language is applied on load
+            f.Show()
+            Dim today As String = BelsaVik.Dates.DateTime.to_ShortDate(Scalar("select entrydate from lib_item where itemid=:i", item))
+            Assert.Equal({today, today}, {Session.Find(Of Label)(f, "lblCreateDate").Text, Session.Find(Of Label)(f, "lblLastUpdate").Text})
+            Dim lists = {"cmbItemClass", "cmbLocation", "cmbCurLocate", "cmbCollection", "cmbItemStatus", "cmbItemSource"}
+            Assert.Equal(Scalar(values, item), String.Join(",", lists.Select(Function(n) CStr(Session.Find(Of ComboBox)(f, n).SelectedValue))))
+            Assert.Empty(Session.Answering("OK", Sub() Session.Raise(f, "btnSuccess_Click", Nothing, EventArgs.Empty)).Where(Function(m) Not m.Contains("เรียบร้อย")))
+        End Using
+        Assert.Equal("2,2,2,2,15,3", Scalar(values, item))
+    End Sub
+
+    <Fact>
     Public Sub C13_CoverIsUploadedShownAndDeleted()
         Dim bibid As String = NewRecord("ปก " & Guid.NewGuid.ToString("N").Substring(0, 6))
         Dim bibno As Integer = CInt(bibid.Substring(1))
