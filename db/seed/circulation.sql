@@ -114,9 +114,9 @@ insert into lib_itemclassfinetype (itemclassid, locationid, finetype) select c.i
 insert into lib_checkblock (blockid, locationid, pttypeid, overrideflag)
   select b.n, 1, 1, 1 from (select 1 n from dual union all select 2 from dual union all select 3 from dual union all select 4 from dual union all select 5 from dual union all select 6 from dual) b;
 
-insert into lib_bibinfo (bibid, title, author, lang, bibstatusid, publisher, pubbeyear, edition) values ('6001', 'ประวัติศาสตร์ไทย', 'สมศักดิ์ ศรีสยาม', 'tha', 1, 'สำนักพิมพ์ห้องสมุด', '2560', '1');
-insert into lib_bibinfo (bibid, title, author, lang, bibstatusid, publisher, pubbeyear, edition) values ('6002', 'Introduction to Algorithms', 'Cormen, Thomas H.', 'eng', 1, 'MIT Press', '2552', '3');
-insert into lib_bibinfo (bibid, title, author, lang, bibstatusid, publisher, pubbeyear, edition) values ('6003', 'Library Science Handbook', 'Jones, Ann', 'eng', 1, 'ALA', '2558', '2');
+insert into lib_bibinfo (bibid, title, author, lang, bibstatusid, mattypeid, publisher, pubbeyear, edition) values ('6001', 'ประวัติศาสตร์ไทย', 'สมศักดิ์ ศรีสยาม', 'tha', 1, 1, 'สำนักพิมพ์ห้องสมุด', '2560', '1');
+insert into lib_bibinfo (bibid, title, author, lang, bibstatusid, mattypeid, publisher, pubbeyear, edition) values ('6002', 'Introduction to Algorithms', 'Cormen, Thomas H.', 'eng', 1, 1, 'MIT Press', '2552', '3');
+insert into lib_bibinfo (bibid, title, author, lang, bibstatusid, mattypeid, publisher, pubbeyear, edition) values ('6003', 'Library Science Handbook', 'Jones, Ann', 'eng', 1, 1, 'ALA', '2558', '2');
 insert into lib_item (itemid, barcode, bibid, callno, itemclassid, collectionid, itemstatusid, locationid, currentlocationid, controlstatus, price, copy, cirperiodflag, countcheckout)
   select '6001-1', 'CIR0001', '6001', 'DS571 ส45', 1, 1, 1, 1, 1, 1, 350, 1, 0, 0 from dual
   union all select '6001-2', 'CIR0002', '6001', 'DS571 ส45', 1, 1, 1, 1, 1, 1, 350, 2, 0, 0 from dual

@@ -488,6 +488,23 @@ Public Class CatalogingJobTests
     End Sub
 
     <Fact>
+    Public Sub C12_CopyIsAddedToASeededRecord()
+        Using list = New Cataloging.FrmItemList().getForm("6001")
+            list.Show()
+            Dim opened As Cataloging.FrmItem = Nothing
+            Using t As New Timer With {.Interval = 100}
+                AddHandler t.Tick, Sub()
+                                       opened = Application.OpenForms.OfType(Of Cataloging.FrmItem).FirstOrDefault
+                                       If opened IsNot Nothing Then opened.Close()
+                                   End Sub
+                t.Start()
+                Session.Raise(list, "tsbAdd_Click", Nothing, EventArgs.Empty)
+            End Using
+            Assert.NotNull(opened)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub C13_CoverIsUploadedShownAndDeleted()
         Dim bibid As String = NewRecord("ปก " & Guid.NewGuid.ToString("N").Substring(0, 6))
         Dim bibno As Integer = CInt(bibid.Substring(1))
