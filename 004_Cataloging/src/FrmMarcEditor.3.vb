@@ -151,7 +151,7 @@ Partial Public NotInheritable Class FrmMarcEditor
             Case "003"
                 data = Library.LibConfig.OrgCode
             Case "005"
-                data = Dates.DateTime.GetServerDateTime("yyyyMMddhh24mmss.ff1", False)
+                data = Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
             Case "008"
                 ' With 6 characters or fewer the field is rebuilt from a default. That is 6 date
                 ' characters plus a 34-character tail, 40 positions in all. Spaces then become

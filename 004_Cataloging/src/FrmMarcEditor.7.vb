@@ -32,7 +32,7 @@ Partial Public Class FrmMarcEditor
             If marcDict.ContainsKey("005") Then
                 marcDict.Remove("005")
             End If
-            marcDict.Add("005", {BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24mmss.ff1", False)}.ToList())
+            marcDict.Add("005", {BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)}.ToList())
 
             'set 008 tag
             If marcDict.ContainsKey("008") Then

@@ -153,6 +153,12 @@ Public Class CatalogingJobTests
         Assert.Equal(bibid, CStr(grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColTag").Value) = "001").Cells("ColData").Value))
         Assert.Equal("1", Scalar("select count(*) from lib_bibleader where bibid=:b", New SQLParam(":b", bibid)))
         Assert.Contains(title, Scalar("select subfield from lib_bibdirdf where bibid=:b and tagid='245'", New SQLParam(":b", bibid)))
+        ' 005, stored and shown, holds the save's time with its minutes (the month stood there)
+        Dim shown As String = CStr(grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColTag").Value) = "005").Cells("ColData").Value)
+        Dim now = Date.ParseExact(BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddHH24miss", False), "yyyyMMddHHmmss", Globalization.CultureInfo.InvariantCulture)
+        For Each f005 In {Scalar("select subfield from lib_bibdirdf where bibid=:b and tagid='005'", New SQLParam(":b", bibid)), shown}
+            Assert.InRange(now - Date.ParseExact(f005.Substring(0, 14), "yyyyMMddHHmmss", Globalization.CultureInfo.InvariantCulture), TimeSpan.Zero, TimeSpan.FromMinutes(1))
+        Next
         ' The save updates the search index: the title heading posts to the new record.
         Assert.Equal("1", Scalar("select count(*) from lib_ptitle p, lib_ititle i where p.indexid=i.indexid and p.bibid=:b and i.phrasedisplay like :t", New SQLParam(":b", bibid), New SQLParam(":t", title & "%")))
         editor.Close()
