@@ -147,6 +147,8 @@ Partial Public Class FrmShowDocument
             row("payamount") = CDbl(dt.Rows(i)("payamount").ToString).ToString("#,##0.00")
             row("payfee") = CDbl(dt.Rows(i)("payfee").ToString).ToString("#,##0.00")
             row("paydetail") = dt.Rows(i)("paydetail").ToString
+            ' The query names the registration's vendor publisher; the letter reads vdname.
+            row("vdname") = dt.Rows(i)("publisher").ToString
             row("title") = dt.Rows(i)("title").ToString
             row("issn") = dt.Rows(i)("isbn").ToString
             row("startissue") = dt.Rows(i)("startissue").ToString

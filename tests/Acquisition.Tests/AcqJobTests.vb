@@ -341,7 +341,8 @@ Public Class AcqJobTests
     Public Sub A25_SubscriptionLetterPrintedSendsTheSerialToItsMembership()
         ' The seeded journal waits for its letter (900), paid in cash, while the subscriptions page loads its rows.
         db.Execute("update lib_acqitem set processid = 900 where acqitemid = 900")
-        db.Execute("update lib_acqsrlregister set paytypeid = 0 where regid = 900")
+        ' Its vendor chosen at registration is vendor 4 (the title's publisher is vendor 2).
+        db.Execute("update lib_acqsrlregister set paytypeid = 0, vdid = 4 where regid = 900")
         ' A second journal (990) waits beside it: one letter for both.
         For Each t In {"lib_acqbib", "lib_acqitem", "lib_acqsrlregister"}
             db.Execute("create table t25 as select * from " & t & " where acqbibid = 900")
@@ -353,13 +354,17 @@ Public Class AcqJobTests
             Dim form = Open("srlMember")
             Dim page = Field(Of UserControl)(form, "objMnRegister")
             Tick(Field(Of DataGridView)(page, "dgvSuggestion"), "ColACQBIBID", "900", "990")
-            Dim rows = 0
+            Dim rows As DataTable = Nothing, envelope As DataRow = Nothing
             Dim letter = New Dictionary(Of String, Action(Of Form)) From {{"FrmShowDocument", Sub(d)
-                                                                                             rows = Field(Of Object)(d, "ReportViewer1").LocalReport.DataSources(0).Value.Rows.Count
+                                                                                             rows = Field(Of Object)(d, "ReportViewer1").LocalReport.DataSources(0).Value
+                                                                                             envelope = Field(Of Object)(d, "ReportViewer2").LocalReport.DataSources(0).Value.Rows(0)
                                                                                              d.DialogResult = DialogResult.OK
                                                                                          End Sub}}
             Dim asked = Run("OK", Sub() Session.Raise(page, "tsbPrint_Click", Nothing, EventArgs.Empty), letter)
-            Assert.Equal(2, rows)
+            Assert.Equal(2, rows.Rows.Count)
+            ' The letter and its envelope go to the registration's vendor.
+            Assert.All(rows.Rows.Cast(Of DataRow), Sub(r) Assert.Equal("บริษัท ฐานข้อมูลวิชาการ จำกัด", CStr(r("vdname"))))
+            Assert.Equal("เรียน คุณปรีชา ข้อมูล|88 ถนนสีลม เขตบางรัก|10500", CStr(envelope("docto")) & "|" & CStr(envelope("addrto")).Split({vbCrLf}, StringSplitOptions.None)(0) & "|" & CStr(envelope("postcodeto")))
             Assert.True(Scalar("select count(*) from lib_acqitem where acqitemid in (900, 990) and processid = 901") = "2", String.Join(" | ", asked))
             form.Close()
         Finally
@@ -367,7 +372,7 @@ Public Class AcqJobTests
                 db.Execute("delete from " & t & " where acqbibid = 990")
             Next
             db.Execute("update lib_acqitem set processid = 902 where acqitemid = 900")
-            db.Execute("update lib_acqsrlregister set paytypeid = null where regid = 900")
+            db.Execute("update lib_acqsrlregister set paytypeid = null, vdid = 2 where regid = 900")
         End Try
     End Sub
 
