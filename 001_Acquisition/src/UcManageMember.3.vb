@@ -222,6 +222,8 @@ Partial Public Class UcManageMember
                     End If
 
                 End With
+                ' Mono raised SelectionChanged before the rows' values were set: the current row's serial is read now.
+                dgvSuggestion_SelectionChanged(Nothing, EventArgs.Empty)
             End If
 
 

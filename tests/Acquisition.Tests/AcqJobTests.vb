@@ -37,9 +37,10 @@ Public Class AcqJobTests
     ''' Runs action as the officer would click through it: each message box is answered with the
     ''' button answer, each other dialog that opens is handed to handlers(its type name) (closed
     ''' with OK when none is given). Returns the messages and dialog names seen. The answers are
-    ''' posted (BeginInvoke), so a dialog opened by an answer is seen too.
+    ''' posted (BeginInvoke), so a dialog opened by an answer is seen too. A message holding the
+    ''' text no is answered No.
     ''' </summary>
-    Private Shared Function Run(answer As String, action As Action, Optional handlers As Dictionary(Of String, Action(Of Form)) = Nothing) As List(Of String)
+    Private Shared Function Run(answer As String, action As Action, Optional handlers As Dictionary(Of String, Action(Of Form)) = Nothing, Optional no As String = Nothing) As List(Of String)
         Dim seen As New List(Of String)
         Dim done As New HashSet(Of Form)
         Dim t As New Timer With {.Interval = 100}
@@ -51,8 +52,9 @@ Public Class AcqJobTests
                                    If f.GetType.FullName.Contains("MessageBox") Then
                                        Dim text = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                        seen.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
+                                       Dim reply = If(no IsNot Nothing AndAlso seen.Last.Contains(no), "No", answer)
                                        Dim buttons = f.Controls.OfType(Of Button).ToList
-                                       Dim b = If(buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = answer), buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = "OK"))
+                                       Dim b = If(buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = reply), buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = "OK"))
                                        f.BeginInvoke(New Action(Sub() If b IsNot Nothing Then b.PerformClick() Else dialog.Close()))
                                    Else
                                        seen.Add(f.GetType.Name)
@@ -373,6 +375,46 @@ Public Class AcqJobTests
             Next
             db.Execute("update lib_acqitem set processid = 902 where acqitemid = 900")
             db.Execute("update lib_acqsrlregister set paytypeid = null, vdid = 2 where regid = 900")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub A25_TwoSerialsMemberedInTurnOnOneScreenEachOnItsOwnSerialChargedOnce()
+        ' The seeded journal (900) and a copy of it (990) wait for their membership (901).
+        For Each t In {"lib_acqbib", "lib_acqitem", "lib_acqsrlregister"}
+            db.Execute("create table t25 as select * from " & t & " where acqbibid = 900")
+            db.Execute("update t25 set acqbibid = 990" & If(t = "lib_acqbib", "", ", acqitemid = 990") & If(t = "lib_acqsrlregister", ", regid = 990", ""))
+            db.Execute("insert into " & t & " select * from t25")
+            db.Execute("drop table t25")
+        Next
+        db.Execute("update lib_acqitem set processid = 901 where acqitemid in (900, 990)")
+        Dim balance = Scalar("select balance || ',' || balancetemp from lib_acqunitpolicy where upid = 1").Split(","c)
+        Try
+            Dim form = Open("srlMember")
+            Run("OK", Sub() Field(Of TabControl)(form, "TabControl1").SelectedIndex = 1)
+            Dim page = Field(Of UserControl)(form, "objMnMember")
+            Dim grid = Field(Of DataGridView)(page, "dgvSuggestion")
+            ' Each in turn, without reopening: its row clicked (and so ticked), its numbers typed, saved.
+            For Each id In {"990", "900"}
+                ' A click on the row already current selects nothing anew (the list reloaded after the first save holds 900 alone).
+                If CStr(grid.CurrentRow.Cells("ColACQBIBID").Value) <> id Then Choose(grid, "ColACQBIBID", id)
+                Session.Raise(page, "dgvSuggestion_Click", grid, EventArgs.Empty)
+                Field(Of TextBox)(page, "txtMemberNo").Text = "M2570-T25-" & id
+                Field(Of TextBox)(page, "txtInvoiceNo").Text = "INV-T25-" & id
+                Dim asked = Run("Yes", Sub() Session.Raise(page, "tsbSaveMember_Click", Nothing, EventArgs.Empty), no:="Marc Holding")
+                Dim member = New SQLParam(":m", "M2570-T25-" & id)
+                Assert.True(Scalar("select count(*) from lib_acqsrlsubscription where memberno = :m and regid = :id", member, New SQLParam(":id", id)) = "1", String.Join(" | ", asked))
+                Assert.Equal(id & "|1", Scalar("select max(acqitemid) || '|' || count(*) from lib_acqtransaction where tstypeid = 10 and acqtstdocno = :m", member))
+            Next
+            form.Close()
+        Finally
+            db.Execute("delete from lib_acqtransaction where acqtstdocno like 'M2570-T25-%'")
+            db.Execute("delete from lib_acqsrlsubscription where memberno like 'M2570-T25-%'")
+            For Each t In {"lib_acqsrlregister", "lib_acqitem", "lib_acqbib"}
+                db.Execute("delete from " & t & " where acqbibid = 990")
+            Next
+            db.Execute("update lib_acqitem set processid = 902 where acqitemid = 900")
+            db.Execute("update lib_acqunitpolicy set balance = :b, balancetemp = :t where upid = 1", New SQLParam(":b", balance(0)), New SQLParam(":t", balance(1)))
         End Try
     End Sub
 
