@@ -227,6 +227,9 @@ Public Class RollBackTypePolicyMailSerialTests
         Dim form = Open("srlExtend")
         Dim due = Inner(Of Global.Acquisition.UcExtend)(form)
         Dim grid = Field(Of DataGridView)(due, "dgvSuggestion")
+        ' Each renewal list's titles can be read (Mono gave the fill column a few pixels).
+        Dim readable = Sub(g As DataGridView) Assert.True(g.Columns("ColitemTitle").Width >= 200, g.Parent.Name)
+        readable(grid)
         Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ColACQBIBID").Value) = "900")
         grid.CurrentCell = row.Cells("ColitemTitle")
         Dim terms = New Dictionary(Of String, Action(Of Form)) From {
@@ -248,6 +251,7 @@ Public Class RollBackTypePolicyMailSerialTests
         tabs.SelectedIndex = 1
         Dim waiting = Inner(Of Global.Acquisition.UcWaitExtend)(form)
         Dim letters = Field(Of DataGridView)(waiting, "dgvSuggestion")
+        readable(letters)
         row = letters.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ColACQBIBID").Value) = "900")
         row.Cells(0).Value = True
         letters.CurrentCell = row.Cells("ColitemTitle")
@@ -258,6 +262,7 @@ Public Class RollBackTypePolicyMailSerialTests
         ' The renewed membership, on the page the letter leads to.
         Dim manage = Inner(Of Global.Acquisition.UcManageExtend)(form)
         Dim renewals = Field(Of DataGridView)(manage, "dgvSuggestion")
+        readable(renewals)
         renewals.CurrentCell = renewals.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ColACQBIBID").Value) = "900").Cells("ColitemTitle")
         Field(Of TextBox)(manage, "txtMemberNo").Text = "M2570-001"
         Field(Of TextBox)(manage, "txtInvoiceNo").Text = "INV2570-001"
