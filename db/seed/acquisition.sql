@@ -86,15 +86,22 @@ insert into lib_acqvendor (vdid, vdcode, vdnameth, vdnameeng, vdaddrth, vdprovin
  (4, 'V0004', 'บริษัท ฐานข้อมูลวิชาการ จำกัด', 'Academic Databases Co., Ltd.', '88 ถนนสีลม เขตบางรัก', '10', 'ไทย', '10500', '02-233-1111', '', 'edb@academicdb.local', 'http://academicdb.local', 'คุณปรีชา ข้อมูล', 'THB', '25690101', 1, 0, 0, 0, 1, 0, 1);
 
 -- The classic budget (suggestions to orders): fiscal year 2570 open (its orders may be charged
--- until lastusedate), one unit with its approver.
-insert into lib_acqbudget (budgetid, year, code, status, amount, balance, startdate, enddate, lastupdate, lastusedate, lasttransacdate) values (1, '2570', 'BG2570', 1, 500000, 500000, '25691001', '25700930', '25691001', '25700930', '25700930');
-insert into lib_acqunit (unitid, unitcode, unitnamethai, unitnameeng, parentunit, unitlevel) values (1, 'LIB', 'ห้องสมุดกลาง', 'Central Library', 0, 1), (2, 'SCI', 'คณะวิทยาศาสตร์', 'Faculty of Science', 1, 2);
+-- until lastusedate), its units with their approver: the central library, which may not transfer
+-- or lend its budget, and two faculties that may.
+insert into lib_acqbudget (budgetid, year, code, status, amount, balance, startdate, enddate, lastupdate, lastusedate, lasttransacdate) values (1, '2570', 'BG2570', 1, 550000, 550000, '25691001', '25700930', '25691001', '25700930', '25700930');
+insert into lib_acqunit (unitid, unitcode, unitnamethai, unitnameeng, parentunit, unitlevel) values (1, 'LIB', 'ห้องสมุดกลาง', 'Central Library', 0, 1), (2, 'SCI', 'คณะวิทยาศาสตร์', 'Faculty of Science', 1, 2), (3, 'ART', 'คณะอักษรศาสตร์', 'Faculty of Arts', 1, 2);
 insert into lib_acqunitpolicy (upid, budgetid, unitid, amount, balance, balancetemp, officerid, userid, status, parentup, rootparent, lendflag, transferflag) values
  (1, 1, 1, 400000, 400000, 400000, 1, 1, 1, 0, 1, 0, 0),
- (2, 1, 2, 100000, 100000, 100000, 1, 1, 1, 1, 1, 1, 1);
+ (2, 1, 2, 100000, 100000, 100000, 1, 1, 1, 1, 1, 1, 1),
+ (3, 1, 3, 50000, 50000, 50000, 1, 1, 1, 1, 1, 1, 1);
 insert into lib_acqapprover (budgetid, userid) values (1, 1);
 insert into lib_acqbudgetsource (bgsourceid, bgsourcename, bgsourcenameeng, useflag) values (1, 'งบประมาณแผ่นดิน', 'Government budget', '1'), (2, 'เงินรายได้', 'Own income', '1');
-insert into lib_acqbudgetsourcelink (bgsourceid, upid) values (1, 1), (2, 2);
+insert into lib_acqbudgetsourcelink (bgsourceid, upid) values (1, 1), (2, 2), (1, 3);
+-- Each unit's money as set from its source (type 1), so its ledger starts from its balance.
+insert into lib_acqtransaction (acqtstid, unitid, upid, budgetid, bgsourceid, acqtstdate, acqtsttime, balancestart, realamount, realbalance, tempamount, tempbalance, tstypeid, note) values
+ (1, 1, 1, 1, 1, '25691001', '080000', 0, 400000, 400000, 400000, 400000, 1, 'ตั้งงบประมาณ(งบประมาณแผ่นดิน)'),
+ (2, 2, 2, 1, 2, '25691001', '080000', 0, 100000, 100000, 100000, 100000, 1, 'ตั้งงบประมาณ(เงินรายได้)'),
+ (3, 3, 3, 1, 1, '25691001', '080000', 0, 50000, 50000, 50000, 50000, 1, 'ตั้งงบประมาณ(งบประมาณแผ่นดิน)');
 
 -- The worklist's budget (FrmSetBudget, FrmGrantUnit, frmTransac): budget 1 open for the fiscal
 -- year, unit 1 granted to admin with 100,000 put in (action 1).
@@ -295,6 +302,13 @@ insert into lib_item (itemid, barcode, bibid, callno, itemclassid, collectionid,
 -- 1 moves the real and the reserved balance, 2 the real one, 3 the reserved one.
 insert into lib_acqtransactiontype (tstypeid, tstypedetail, negflag, inserttype) values
  (9, 'ตัดงบประมาณประมาณการ', 1, 3), (10, 'ตรวจรับ', 1, 2), (15, 'คืนงบประมาณ', 0, 3), (16, 'ตัดงบเพิ่ม', 1, 3), (17, 'ค่าใช้จ่ายเพิ่มเติม', 1, 1);
+-- The budget screens' types (AcqPolicy.INSERT_TRANSACTION): each moves the real and the reserved
+-- balance, as its callers move balance and balancetemp; the giving side's is taken off, and the
+-- note, the other unit's code or the budget source, follows the text.
+insert into lib_acqtransactiontype (tstypeid, tstypedetail, negflag, inserttype) values
+ (1, 'ตั้งงบประมาณ', 0, 1), (3, 'จัดสรรงบประมาณให้', 1, 1), (4, 'รับจัดสรรงบประมาณจาก', 0, 1),
+ (5, 'โอนงบประมาณให้', 1, 1), (6, 'รับโอนงบประมาณจาก', 0, 1), (7, 'ยืมงบประมาณจาก', 0, 1), (8, 'ให้ยืมงบประมาณแก่', 1, 1),
+ (23, 'คืนเงินยืมงบประมาณให้', 1, 1), (24, 'รับคืนเงินยืมงบประมาณจาก', 0, 1), (25, 'ลดงบประมาณ', 1, 1), (26, 'เพิ่มงบประมาณ', 0, 1);
 
 -- The patron types that may suggest and register titles at the central library (the officer's own
 -- patron record is of type 1).

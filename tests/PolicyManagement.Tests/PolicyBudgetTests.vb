@@ -127,6 +127,34 @@ Partial Public Class PolicyJobTests
     End Sub
 
     <Fact>
+    Public Sub M19_EachBudgetMoveTakesTheGiversMoneyOffAndAddsTheReceiversWithItsText()
+        ' The types as the budget screens write them; 3, 5, 8, 23 and 25 for the unit that gives.
+        Dim policy As New PolicyManagement.AcqPolicy
+        Dim conn As New DbExecute
+        Dim got As New List(Of String)
+        Assert.True(conn.OpenConn)
+        Dim cmd = conn.Conn.CreateCommand
+        cmd.Transaction = conn.Conn.BeginTransaction
+        Try
+            For Each type In {"1", "3", "4", "5", "6", "7", "8", "23", "24", "25", "26"}
+                cmd.CommandText = policy.INSERT_TRANSACTION("", "2", "2", "1", 100, type, "", "LIB", "", cmd)
+                cmd.ExecuteNonQuery()
+                cmd.CommandText = "select realamount, tempamount, realbalance, balancestart, note from lib_acqtransaction where acqtstid = (select max(acqtstid) from lib_acqtransaction)"
+                Using r = cmd.ExecuteReader
+                    r.Read()
+                    Dim note = r(4).ToString
+                    got.Add(String.Join(" ", type, Val(r(0).ToString), Val(r(1).ToString), Val(r(2).ToString) - Val(r(3).ToString), note.EndsWith("(LIB)") AndAlso note <> "(LIB)"))
+                End Using
+            Next
+        Finally
+            cmd.Transaction.Rollback()
+            conn.CloseConn()
+        End Try
+        Assert.Equal({"1 100 100 100 True", "3 -100 -100 -100 True", "4 100 100 100 True", "5 -100 -100 -100 True", "6 100 100 100 True", "7 100 100 100 True",
+                      "8 -100 -100 -100 True", "23 -100 -100 -100 True", "24 100 100 100 True", "25 -100 -100 -100 True", "26 100 100 100 True"}, got)
+    End Sub
+
+    <Fact>
     Public Sub M19_TheLendingDocumentCarriesItsTemplateAndTheLenderAndBorrower()
         ' A borrowing as the lend dialog saves it: the unit it was opened on (1) lends to the unit picked (2).
         db.Execute("insert into lib_acqborrowing (borid, borcode, borrower, lender, bordate, bortime, boramount, borstatus, bortype, officerid, payflag) values (901, '000901', 2, 1, '25691215', '100000', 1500, 0, 1, 1, 0)")
