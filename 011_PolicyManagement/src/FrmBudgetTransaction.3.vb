@@ -311,6 +311,7 @@ Partial Public Class FrmBudgetTransaction
                     transfermoney = row("TRANSFERMONEY").ToString
                     recborrmoneye = row("RECBORRMONEY").ToString
                     rectransfmoney = row("RECTRANSFMONEY").ToString
+                    ckbTransfer.Checked = (row("transferflag").ToString = "1")
                     _UPID = row("upid").ToString
 
 

@@ -127,6 +127,19 @@ Partial Public Class PolicyJobTests
     End Sub
 
     <Fact>
+    Public Sub M19_TheScreenShowsWhetherTheUnitMayTransferAndRefusesOneThatMayNot()
+        Dim form = Open("mnuTransaction")
+        Dim tree = Session.Find(Of TreeView)(form, "trvBudget")
+        Dim allowed = Session.Find(Of CheckBox)(form, "ckbTransfer")
+        tree.SelectedNode = Nodes(tree).First(Function(n) CStr(n.Tag) = "2")
+        Assert.True(allowed.Checked)
+        tree.SelectedNode = Nodes(tree).First(Function(n) CStr(n.Tag) = "1")
+        Assert.False(allowed.Checked)
+        Assert.Contains("ไม่อนุญาตให้โอนงบประมาณ", Session.Answering("OK", Sub() Item(form, "tsbNewTransfer").PerformClick()).Single)
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub M19_EachBudgetMoveTakesTheGiversMoneyOffAndAddsTheReceiversWithItsText()
         ' The types as the budget screens write them; 3, 5, 8, 23 and 25 for the unit that gives.
         Dim policy As New PolicyManagement.AcqPolicy
