@@ -304,22 +304,18 @@ Public Class FrmBudgetLendDialog
                     strSQL = "UPDATE LIB_ACQUNITPOLICY SET "
                     strSQL += " USERID=:p0"
                     strSQL += ",LENDMONEY=:p1"
-                    strSQL += ",BALANCE=:p2"
-                    strSQL += ",BALANCETEMP=:p3"
-                    strSQL += " where upid=:p4"
+                    strSQL += " where upid=:p2"
                     objComm.CommandText = strSQL
-                    SetParameters(objComm, userid, CDbl(BorrowAmount) + CDbl(lendmoney), NewFromBalance, NewFromBalanceTemp, _FromUPID)
+                    SetParameters(objComm, userid, CDbl(BorrowAmount) + CDbl(lendmoney), _FromUPID)
                     objComm.ExecuteNonQuery()
                     objComm.Parameters.Clear()
 
                     strSQL = "UPDATE LIB_ACQUNITPOLICY SET "
                     strSQL += " USERID=:p0"
                     strSQL += ",RECBORRMONEY=:p1"
-                    strSQL += ",BALANCE=:p2"
-                    strSQL += ",BALANCETEMP=:p3"
-                    strSQL += " where upid=:p4"
+                    strSQL += " where upid=:p2"
                     objComm.CommandText = strSQL
-                    SetParameters(objComm, userid, CDbl(BorrowAmount) + CDbl(recborrowmoney), NewToBalance, NewToBalanceTemp, _ToUPID)
+                    SetParameters(objComm, userid, CDbl(BorrowAmount) + CDbl(recborrowmoney), _ToUPID)
                     objComm.ExecuteNonQuery()
                     objComm.Parameters.Clear()
 

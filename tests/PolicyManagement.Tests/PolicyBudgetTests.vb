@@ -127,6 +127,68 @@ Partial Public Class PolicyJobTests
     End Sub
 
     <Fact>
+    Public Sub M19_ALendingMovesEachUnitsBalanceOnce()
+        ' Lent at once (BRAPVFLAG 0): the science faculty (upid 2) lends 1,500 to the arts faculty (3).
+        Dim read = Function() (From u In {2, 3} From c In {"balance", "balancetemp"} Select Val(Scalar("select " & c & " from lib_acqunitpolicy where upid=" & u))).ToArray
+        Dim before = read()
+        db.Execute("update lib_parameter set value='0' where upper(key)='BRAPVFLAG'")
+        Dim form = Open("mnuTransaction")
+        Dim tree = Session.Find(Of TreeView)(form, "trvBudget")
+        tree.SelectedNode = Nodes(tree).First(Function(n) CStr(n.Tag) = "2")
+        Dim approval = IO.Path.Combine(IO.Path.GetTempPath, "lending.docx")
+        IO.File.WriteAllText(approval, "approved")
+        Dim filled = False, picked = False, saved = False
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                   If TypeOf f Is PolicyManagement.FrmSelectBudget AndAlso Not picked Then
+                                       picked = True
+                                       Dim units = Session.Find(Of TreeView)(f, "trvBudget")
+                                       units.SelectedNode = Nodes(units).First(Function(n) CStr(n.Tag) = "3")
+                                       f.BeginInvoke(Sub() Session.Find(Of Button)(f, "btnOK").PerformClick())
+                                   ElseIf TypeOf f Is PolicyManagement.FrmBudgetLendDialog AndAlso Not filled Then
+                                       filled = True
+                                       Session.Find(Of TextBox)(f, "txtTransferMoney").Text = "1500"
+                                       Session.Raise(f, "txtTransferMoney_Leave", Nothing, EventArgs.Empty)
+                                       Session.Find(Of TextBox)(f, "txtPath").Text = approval
+                                       f.BeginInvoke(Sub() Session.Find(Of Button)(f, "btnSelectBudget").PerformClick())
+                                   ElseIf TypeOf f Is PolicyManagement.FrmBudgetLendDialog AndAlso Not saved AndAlso Session.Find(Of TextBox)(f, "txtToCODE").Text = "ART" Then
+                                       saved = True
+                                       Session.Raise(f, "btnSave_Click", Nothing, EventArgs.Empty)
+                                   Else
+                                       Continue For
+                                   End If
+                                   Return
+                               Next
+                           End Sub
+        ' The confirmation and the offer to print are answered Yes and the document closed; the save
+        ' runs inside the first timer's tick, so a second timer answers.
+        Dim answers As New Timer With {.Interval = 200}
+        AddHandler answers.Tick, Sub()
+                                     For Each f In Application.OpenForms.Cast(Of Form).ToList
+                                         If f.GetType.FullName.Contains("MessageBox") Then
+                                             f.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Yes").PerformClick()
+                                         ElseIf TypeOf f Is PolicyManagement.FrmBudgetDoc AndAlso f.Visible Then
+                                             f.Close()
+                                         End If
+                                     Next
+                                 End Sub
+        t.Start()
+        answers.Start()
+        Try
+            Item(form, "tsbNewLend").PerformClick()
+        Finally
+            t.Stop()
+            answers.Stop()
+            db.Execute("update lib_parameter set value='1' where upper(key)='BRAPVFLAG'")
+        End Try
+        form.Close()
+        ' Each unit's balance and reserve move by the amount, once.
+        Dim after = read()
+        Assert.Equal({-1500.0, -1500.0, 1500.0, 1500.0}, after.Select(Function(v, i) v - before(i)))
+    End Sub
+
+    <Fact>
     Public Sub M19_TheScreenShowsWhetherTheUnitMayTransferAndRefusesOneThatMayNot()
         Dim form = Open("mnuTransaction")
         Dim tree = Session.Find(Of TreeView)(form, "trvBudget")
