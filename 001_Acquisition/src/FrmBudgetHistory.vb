@@ -222,6 +222,16 @@ Public Class FrmBudgetHistory
                   New SolidBrush(Me.dgvBudget.ColumnHeadersDefaultCellStyle.ForeColor), rect, fmt)
                 Dim dline As New Pen(Me.dgvBudget.GridColor)
                 e.Graphics.DrawLine(dline, rect.X, rect.Height, rect.Width + rect.X, rect.Height)
+                ' Mono centres a header's text (BottomCenter is not kept), under the group label:
+                ' each of the two columns' own text is drawn again in the lower half.
+                For K As Integer = J To J + 1
+                    Dim cell As Rectangle = Me.dgvBudget.GetCellDisplayRectangle(K, -1, True)
+                    cell.Inflate(-1, 0)
+                    cell.Y += rect.Height + 1
+                    cell.Height -= rect.Height + 2
+                    e.Graphics.FillRectangle(New SolidBrush(Me.dgvBudget.ColumnHeadersDefaultCellStyle.BackColor), cell)
+                    e.Graphics.DrawString(Me.dgvBudget.Columns(K).HeaderText, Me.dgvBudget.ColumnHeadersDefaultCellStyle.Font, New SolidBrush(Me.dgvBudget.ColumnHeadersDefaultCellStyle.ForeColor), cell, fmt)
+                Next
                 I += 1
             ElseIf J < 3 Or J = 7 Then
                 Dim rect As Rectangle = Me.dgvBudget.GetCellDisplayRectangle(J, -1, True)

@@ -550,7 +550,14 @@ Public Class AcqJobTests
                                                                                       End Sub}}
         Run("OK", Sub() Session.Raise(form, "btnSelect_Click", Nothing, EventArgs.Empty), pick)
         asked = Run("OK", Sub() Session.Raise(form, "btnSearch_Click", Nothing, EventArgs.Empty))
-        Assert.True(Field(Of DataGridView)(form, "dgvBudget").Rows.Count > 0, String.Join(" | ", asked))
+        Dim grid = Field(Of DataGridView)(form, "dgvBudget")
+        Assert.True(grid.Rows.Count > 0, String.Join(" | ", asked))
+        ' The columns and filters shown read in Thai (No 2, ACQTSTDATE, Label 1-3 before) and Search
+        ' lies within its box (it was cut off at the box's foot).
+        Dim shown = grid.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Select(Function(c) c.HeaderText).Concat({"lblSearch", "Label1", "Label2", "Label3"}.Select(Function(n) Field(Of Label)(form, n).Text))
+        Assert.All(shown, Sub(t) Assert.Matches("[\u0E00-\u0E7F]", t))
+        Dim search = Field(Of Button)(form, "btnSearch")
+        Assert.True(search.Bottom <= search.Parent.ClientSize.Height, search.Bottom & " > " & search.Parent.ClientSize.Height)
         form.Close()
     End Sub
 
