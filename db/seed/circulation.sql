@@ -69,6 +69,34 @@ insert into lib_cirpaymenttype (cpid, cpname, cpdesc, cpstatus, cpdelflag) selec
 insert into lib_cirpaymenttype (cpid, cpname, cpdesc, cpstatus, cpdelflag) select 3, 'โอนเงิน', 'Transfer', '1', '0' from dual where not exists (select 1 from lib_cirpaymenttype where cpid = 3);
 insert into lib_cirfintype (cirfintypeid, cirfintypename) select 1, 'ค่าปรับเกินกำหนดส่ง' from dual where not exists (select 1 from lib_cirfintype where cirfintypeid = 1);
 insert into lib_cirfintype (cirfintypeid, cirfintypename) select 2, 'ค่าปรับทรัพยากรหาย' from dual where not exists (select 1 from lib_cirfintype where cirfintypeid = 2);
+-- The fine receipts of location 1 on A4 (printtype 1), the default of each kind that CirMod.GetInvoiceSetting
+-- and PrintInvoice read: overdue (1) and lost item (2). The query gives the invoice's rows: the header's
+-- fields from the first, an item line (title with the amount paid, barcode) from each, and for a lost item
+-- its price, times (collection), fee and overdue fine, from its lost row (its overdue fine's row has the
+-- same lostid).
+insert into lib_cirinvdtemplate (cirinvdtempid, cirfintypeid, cirfintype, locationid, printtype, papersize, padding, setdefault, cirinvdquery)
+  select 30 + t.n, t.n, t.name, 1, '1', '300', '40;40;40;40', 1,
+  'select u.barcode patroncode, m.fnamethai || '' '' || m.lnamethai patronname, pt.pttypenamethai, om.fnamethai || '' '' || om.lnamethai officername, f.transacofficer officerid, f.invoiceid, f.transacdate, f.transactime, cp.cpname, i.barcode, b.title, i.callno, i.bibid, f.realpaymoney'
+  || t.cols || ' from lib_cirtransac f join lib_circulation c on c.cirid = f.cirid join lib_item i on i.itemid = c.itemid left join lib_bibinfo b on b.bibid = i.bibid join lib_ptuser u on u.userid = c.userid join lib_ptmember m on m.memberid = u.memberid left join lib_pttype pt on pt.pttypeid = u.pttypeid left join lib_cirpaymenttype cp on cp.cpid = f.cpid left join lib_ptofficer o on o.officerid = f.transacofficer left join lib_ptmember om on om.memberid = o.memberid'
+  || t.joins || ' where f.invoiceid = ''{0}'' order by f.fintransacid'
+  from (select 1 n, 'ค่าปรับเกินกำหนดส่ง' name, '' cols, '' joins from dual
+   union all select 2, 'ค่าปรับทรัพยากรหาย', ', nvl(l.lostitemprice, 0) lostitemprice, nvl(co.mullost, 0) mullost, nvl(l.lostfee, 0) lostfee, nvl(l.lostfine, 0) titemfine',
+   ' join lib_cirinformlost l on l.lostid = f.lostid and f.cirfintypeid = 2 left join lib_collection co on co.collectionid = i.collectionid' from dual) t;
+insert into lib_cirinvdtempdata (invtempdataid, cirinvdtempid, invdpart, align, name, display, data, querytext, ordertext, visibletext)
+  select t.n * 10 + l.k, 30 + t.n, l.part, l.align, l.name, l.name, decode(l.k, 2, t.title, l.data), l.querytext, l.ord, 1
+  from (select 1 n, 'ใบเสร็จรับเงินค่าปรับ' title from dual union all select 2, 'ใบเสร็จรับเงินค่าทรัพยากรหาย' from dual) t,
+  (select null kind, 1 k, '1' part, 'c' align, 'Location' name, '' data, 'select locationnamethai from lib_location where locationid = {0}' querytext, 1 ord from dual
+   union all select null, 2, '1', 'c', 'Title', '', '', 2 from dual
+   union all select null, 3, '1', 'l', 'Invoice', 'เลขที่ [InvoiceID]  วันที่ [Paydate]', '', 3 from dual
+   union all select null, 4, '1', 'l', 'Patron', 'สมาชิก [PatronName] ([Patroncode]) [PatronType]', '', 4 from dual
+   union all select null, 5, '1', 'l', 'Payment', 'ชำระโดย [Paymenttype]', '', 5 from dual
+   union all select null, 6, '2', 'l', 'Item', '[TITLE]', '', 0 from dual
+   union all select null, 7, '2', 'l', 'Barcode', '[BARCODE]', '', 1 from dual
+   union all select 2, 8, '2', 'l', 'Price', 'ค่าทรัพยากร [price] x [n][sum]', '', 2 from dual
+   union all select 2, 9, '2', 'l', 'Fee', 'ค่าดำเนินการ[fee]', '', 3 from dual
+   union all select 2, 10, '2', 'l', 'Fine', 'ค่าปรับเกินกำหนด[itemfine]', '', 4 from dual
+   union all select null, 0, '3', 'l', 'Officer', 'เจ้าหน้าที่ [Officer]', '', 0 from dual) l
+  where l.kind is null or l.kind = t.n;
 insert into lib_cirtransactype (cirtransactypeid, cirtransacname) select 0, 'ค่าปรับ' from dual where not exists (select 1 from lib_cirtransactype where cirtransactypeid = 0);
 insert into lib_cirtransactype (cirtransactypeid, cirtransacname) select 1, 'จ่าย' from dual where not exists (select 1 from lib_cirtransactype where cirtransactypeid = 1);
 insert into lib_cirtransactype (cirtransactypeid, cirtransacname) select 2, 'ลดหย่อน' from dual where not exists (select 1 from lib_cirtransactype where cirtransactypeid = 2);

@@ -113,6 +113,24 @@ Public Class CirJobTests
         form.Close()
     End Sub
 
+    ''' <summary>Ask, while a receipt's printer dialog is answered OK: it prints on the default printer (PDF, to ~/PDF).</summary>
+    Private Shared Function AskPrinting(answer As String, action As Action) As List(Of String)
+        Return AskWithDialog(Of Form)(Sub(f) If f.GetType.FullName.Contains("CommonDialog") Then f.AcceptButton.PerformClick(), answer, action)
+    End Function
+
+    Private Shared Function Printed() As Integer
+        Dim folder = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Return If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder).Length, 0)
+    End Function
+
+    ''' <summary>The lines PrintInvoice prints for the invoice (fintype 1 a fine, 2 a lost item).</summary>
+    Private Shared Function Receipt(fintype As String, invoiceid As String) As List(Of String)
+        Dim r As New Global.Circulation.PrintInvoice(fintype, invoiceid)
+        Assert.True(r.MapInvoiceData())
+        Dim lines = CType(GetType(Global.Circulation.PrintInvoice).GetField("dtprint", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(r), DataTable)
+        Return lines.Rows.Cast(Of DataRow).Select(Function(x) CStr(x(0))).ToList
+    End Function
+
     <Fact>
     Public Sub PayingAFineClosesItUnderAnInvoice()
         Dim cirid = Lend("6001-2", "1002", 10, -2)
@@ -124,8 +142,25 @@ Public Class CirJobTests
         Dim grid = Ctl(Of DataGridView)(form, "dgvFine")
         Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("colrfineCirID").Value) = cirid)
         row.Cells("colrfineCheckbox").Value = True
-        Ask("Yes", Sub() Raise(form, "btnNormalPay_Click", Nothing, EventArgs.Empty))
+        Dim before = Printed()
+        Assert.DoesNotContain(AskPrinting("Yes", Sub() Raise(form, "btnNormalPay_Click", Nothing, EventArgs.Empty)), Function(m) m.StartsWith("03."))
         Assert.Equal("0", Scalar("select count(*) from lib_cirtransac where cirid = :c and invoiceid is null and totalmoney > 0", New SQLParam(":c", cirid)))
+        ' Its receipt is printed, with the invoice, the patron, the item's fine and the total.
+        Session.WaitFor(Function() Printed() > before)
+        Dim inv = Scalar("select invoiceid from lib_cirtransac where cirid = :c and invoiceid is not null", New SQLParam(":c", cirid))
+        Dim paid = CDbl(Scalar("select realpaymoney from lib_cirtransac where invoiceid = :i", New SQLParam(":i", inv))).ToString("N2")
+        Dim lines = Receipt("1", inv)
+        Assert.Contains("c\ใบเสร็จรับเงินค่าปรับ", lines)
+        Assert.Contains(lines, Function(l) l.Contains(Global.Circulation.CirUtil.INVDDB2Display(inv)))
+        Assert.Contains(lines, Function(l) l.Contains("(P1002)"))
+        Assert.Contains(lines, Function(l) l.EndsWith("\r\" & paid))
+        Assert.Contains("l\รวมค่าปรับ\r\" & paid & " บาท", lines)
+        ' And printed again from the payment history's print column.
+        Dim history = Ctl(Of DataGridView)(form, "dgvPayHistory")
+        row = history.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("colPayHisInvID").Value) = inv)
+        before = Printed()
+        AskPrinting("Yes", Sub() Raise(form, "dgvPayHistory_CellContentClick", history, New DataGridViewCellEventArgs(history.Columns("colhisPrint").Index, row.Index)))
+        Session.WaitFor(Function() Printed() > before)
         form.Close()
     End Sub
 
@@ -424,10 +459,13 @@ Public Class CirJobTests
         Dim lost = Ctl(Of DataGridView)(form, "dgvlost")
         Assert.Equal(1, lost.Rows.Count)
         lost.CurrentCell = lost.Rows(0).Cells("collostbarcode")
-        Ask("OK", Sub() Raise(form, "dgvlost_CellDoubleClick", lost, New DataGridViewCellEventArgs(0, 0)))
+        AskPrinting("OK", Sub() Raise(form, "dgvlost_CellDoubleClick", lost, New DataGridViewCellEventArgs(0, 0)))
         Ctl(Of RadioButton)(form, "rbtLibAcq").Checked = True
-        Ask("Yes", Sub() Raise(form, "btnPayLost_Click", Nothing, EventArgs.Empty))
+        AskPrinting("Yes", Sub() Raise(form, "btnPayLost_Click", Nothing, EventArgs.Empty))
         Assert.Equal(0, lost.Rows.Count)
+        Dim lines = Receipt("2", Scalar("select invoiceid from lib_cirtransac where cirid = :c and lostid is not null", New SQLParam(":c", cirid)))
+        Assert.Contains("l\ค่าทรัพยากร 2500 x 1\r\2500", lines)
+        Assert.Contains("l\รวมค่าปรับ\r\2,550.00 บาท", lines)
         Assert.Equal("แจ้งหาย ชำระแล้ว", status())
         Assert.Equal("2550", Scalar("select sum(paymoney) from lib_cirtransac where cirid = :c and invoiceid is not null", New SQLParam(":c", cirid)))
         Assert.Contains(Ctl(Of DataGridView)(form, "dgvlosthistory").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("colhiscirid").Value) = cirid)
