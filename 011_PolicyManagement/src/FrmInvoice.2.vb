@@ -408,9 +408,9 @@ Partial Public Class FrmInvoice
     End Sub
 
     Private Sub btnLoaddefault_Click(sender As Object, e As EventArgs) Handles btnLoaddefault.Click
-        ' A value of "0" in either combo means nothing has been chosen, and a default layout needs
-        ' both choices.
-        If cbofintype.SelectedValue.ToString = "0" Then
+        ' No fine type (LoadCombo's "0" matches none, so nothing is selected) or print type "0"
+        ' means nothing has been chosen, and a default layout needs both choices.
+        If cbofintype.SelectedValue Is Nothing OrElse cbofintype.SelectedValue.ToString = "0" Then
             MessageBox.Show(getMessage("กรุณาระบุประเภทค่าปรับ"))
             Exit Sub
         End If

@@ -391,7 +391,7 @@ Partial Public Class FrmInvoice
             End If
 
             Dim drows As DataRow() = dtTemplateData.Select("INVDPART = 1")
-            For Each row As DataRow In drows
+            For Each row As DataRow In drows.Reverse()
                 ' Within the header, the Logo row is drawn as a button in pnlPic and every other
                 ' row as a label in pnlHeader.
                 If row("display").ToString = "Logo" Then
@@ -414,7 +414,7 @@ Partial Public Class FrmInvoice
                     pnlLbl = PrepareLabel(row, ViewDisplay)
                     pnlHeader.Controls.Add(pnlLbl)
                     ' With DockStyle.Top, a control added later docks above those added earlier,
-                    ' so the last row in drows shows at the top of the panel.
+                    ' so the rows are added last first and the first row shows at the top.
                     pnlLbl.Dock = DockStyle.Top
                 End If
             Next
@@ -422,7 +422,7 @@ Partial Public Class FrmInvoice
             ''''''''''''''''''''''''' Body ''''''''''''''''''''''''''''''''
             pnlbody.Controls.Clear()
             drows = dtTemplateData.Select("INVDPART = 2")
-            For Each row As DataRow In drows
+            For Each row As DataRow In drows.Reverse()
                 Dim pnlLbl As New Label
                 pnlLbl = PrepareLabel(row, ViewDisplay)
                 pnlbody.Controls.Add(pnlLbl)
@@ -432,7 +432,7 @@ Partial Public Class FrmInvoice
             ''''''''''''''''''''''''' Footer ''''''''''''''''''''''''''''''''
             pnlfooter.Controls.Clear()
             drows = dtTemplateData.Select("INVDPART = 3")
-            For Each row As DataRow In drows
+            For Each row As DataRow In drows.Reverse()
                 Dim pnlLbl As New Label
                 pnlLbl = PrepareLabel(row, ViewDisplay)
                 pnlfooter.Controls.Add(pnlLbl)

@@ -334,9 +334,9 @@ Partial Public Class FrmInvoice
             For ih As Integer = 0 To pnlHeader.Controls.Count - 1
                 Dim dr = dtorder.NewRow
                 dr.Item("tempid") = pnlHeader.Controls(ih).Name
-                ' Order is the control's index in the panel's Controls collection, starting at 0.
-                ' A label at index 2 in the body is saved with ordertext 2 and invdpart 2.
-                dr.Item("order") = ih
+                ' Order counts from the top of the panel: the highest index in its Controls collection,
+                ' docked first, is saved with ordertext 0, so the lines print as they are shown.
+                dr.Item("order") = pnlHeader.Controls.Count - 1 - ih
                 Select Case pnlHeader.Controls(ih).GetType.ToString
                     ' Buttons in a panel get only name, order and part. Their visible and align
                     ' stay unset and are saved as empty strings.
@@ -383,7 +383,7 @@ Partial Public Class FrmInvoice
             For ib As Integer = 0 To pnlbody.Controls.Count - 1
                 Dim dr = dtorder.NewRow
                 dr.Item("tempid") = pnlbody.Controls(ib).Name
-                dr.Item("order") = ib
+                dr.Item("order") = pnlbody.Controls.Count - 1 - ib
                 Select Case pnlbody.Controls(ib).GetType.ToString
                     Case "System.Windows.Forms.Button"
                     Case "System.Windows.Forms.Label"
@@ -425,7 +425,7 @@ Partial Public Class FrmInvoice
             For ic As Integer = 0 To pnlfooter.Controls.Count - 1
                 Dim dr = dtorder.NewRow
                 dr.Item("tempid") = pnlfooter.Controls(ic).Name
-                dr.Item("order") = ic
+                dr.Item("order") = pnlfooter.Controls.Count - 1 - ic
                 Select Case pnlfooter.Controls(ic).GetType.ToString
                     Case "System.Windows.Forms.Button"
                     Case "System.Windows.Forms.Label"

@@ -24,6 +24,18 @@ insert into lib_ddcosttype (ddcosttypeid, ddcosttype, ddcosttyperate, ddcosttype
 insert into lib_cirfintype (cirfintypeid, cirfintypename) select 3, 'เติมเงิน' from dual where not exists (select 1 from lib_cirfintype where cirfintypeid = 3);
 insert into lib_cirfintype (cirfintypeid, cirfintypename) select 4, 'คืนเงิน' from dual where not exists (select 1 from lib_cirfintype where cirfintypeid = 4);
 insert into lib_cirfintype (cirfintypeid, cirfintypename) select 5, 'ยกเลิกรายการ' from dual where not exists (select 1 from lib_cirfintype where cirfintypeid = 5);
+-- The system's receipt of each kind (1-5) on A4 (printtype 1, ids 41-45) and slip (2, ids 51-55),
+-- ownerofficer '9': what the receipt editor's Load default (FrmInvoice.Load_default) copies into a new
+-- template. Each has the query and lines of location 1's default of its kind.
+insert into lib_cirinvdtemplate (cirinvdtempid, cirfintypeid, cirfintype, ownerofficer, printtype, papersize, padding, setdefault, cirinvdquery)
+  select t.cirinvdtempid + p.n * 10, t.cirfintypeid, t.cirfintype, '9', p.n, p.papersize, p.padding, 0, t.cirinvdquery
+  from lib_cirinvdtemplate t, (select 1 n, '300' papersize, '40;40;40;40' padding from dual union all select 2, '302', '8;8;8;8' from dual) p
+  where t.locationid = 1 and t.setdefault = 1;
+insert into lib_cirinvdtempdata (invtempdataid, cirinvdtempid, invdpart, align, name, display, data, querytext, ordertext, visibletext)
+  select d.invtempdataid + p.n * 100, d.cirinvdtempid + p.n * 10, d.invdpart, d.align, d.name, d.display, d.data, d.querytext, d.ordertext, d.visibletext
+  from lib_cirinvdtempdata d, (select 1 n from dual union all select 2 from dual) p where d.cirinvdtempid between 31 and 35;
+select setval(lib_cirinvdtemp_seq, 60);
+select setval(lib_cirinvdtempdata_seq, 300);
 -- The acquisition and budget documents' page (A4, cm) and type settings of the seeded locations (CL 1, BR 2): the budget
 -- screens lay their reports out from them (DocumentLayout) and the acquisition policy edits them.
 insert into lib_acqdocumentsetting (locationid, pagewidth, pageheight, marginleft, marginright, margintop, marginbottom,

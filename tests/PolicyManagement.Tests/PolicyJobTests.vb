@@ -342,7 +342,7 @@ Partial Public Class PolicyJobTests
         Assert.Empty(Session.Answering("OK", Sub() Session.Find(Of Button)(copy, "btnAddnewSave").PerformClick()))
         copy.Close()
         Assert.Equal(text, Scalar("select data from lib_cirinvdtempdata where invtempdataid=:l", New SQLParam(":l", line)))
-        ' A copy is its officer's own: the newest of them (the seeded templates have no owner).
+        ' A copy is its officer's own: the newest of them (numbered after the seeded templates).
         Dim id = Scalar("select max(cirinvdtempid) from lib_cirinvdtemplate where ownerofficer is not null")
         Assert.NotEqual("", id)
         Assert.Equal(Scalar("select count(*) from lib_cirinvdtempdata where cirinvdtempid=:s", New SQLParam(":s", source)), Scalar("select count(*) from lib_cirinvdtempdata where cirinvdtempid=:c", New SQLParam(":c", id)))
@@ -384,6 +384,28 @@ Partial Public Class PolicyJobTests
             Assert.Equal(If(paper, kept(0) & "|340", (CInt(kept(0)) - 1) & "|" & kept(1)), Scalar(shape, New SQLParam(":t", id)))
         Next
         Assert.Equal(String.Join("|", kept), Scalar(shape, New SQLParam(":t", source)))
+    End Sub
+
+    <Fact>
+    Public Sub M11_ANewReceiptTemplateIsMadeFromTheSystemDefault()
+        Dim form As New PolicyManagement.FrmInvoice(BelsaVik.OpenMode.NewMode, "")
+        form.Show()
+        Application.DoEvents()
+        Dim load = Sub() Session.Find(Of Button)(form, "btnLoaddefault").PerformClick()
+        Assert.Equal({"กรุณาระบุประเภทค่าปรับ"}, Session.Answering("OK", load))
+        ' The lost-item receipt (kind 2) on slip (print type 2): the system's default has 11 lines.
+        Session.Find(Of ComboBox)(form, "cbofintype").SelectedValue = CDec(2)
+        Session.Find(Of ComboBox)(form, "cboprinttype").SelectedValue = "2"
+        Assert.Empty(Session.Answering("OK", load))
+        Assert.Equal(11, Session.Find(Of DataGridView)(form, "dgvData").Rows.Count)
+        ' Its layout shows the lines as they print: the location first, at the top of the header.
+        Assert.Equal("Location", Session.Find(Of Panel)(form, "pnlHeader").Controls.Cast(Of Control).OrderBy(Function(c) c.Top).First.Text)
+        Session.Answering("OK", Sub() Item(form, "tsbSave").PerformClick())
+        form.Close()
+        Dim id = Scalar("select max(cirinvdtempid) from lib_cirinvdtemplate where ownerofficer is not null")
+        Assert.Equal("2|2|11", Scalar("select max(t.cirfintypeid)||'|'||max(t.printtype)||'|'||count(*) from lib_cirinvdtemplate t join lib_cirinvdtempdata d on d.cirinvdtempid = t.cirinvdtempid where t.cirinvdtempid = :id", New SQLParam(":id", id)))
+        Assert.Contains("lib_cirinformlost", Scalar("select cirinvdquery from lib_cirinvdtemplate where cirinvdtempid = :id", New SQLParam(":id", id)))
+        Assert.Equal("0", Scalar("select ordertext from lib_cirinvdtempdata where cirinvdtempid = :id and name = 'Location'", New SQLParam(":id", id)))
     End Sub
 
     <Fact>
