@@ -234,10 +234,6 @@ Public Class FrmBudgetLendDialog
         Dim BorrowTime As String = sysTime
         Dim BorrowAmount As String = Replace(txtTransferMoney.Text, ",", "")
         Dim brapvlevel As String = objPolicy.Get_BRAPVFLAG
-        Dim NewToBalance As String = CDbl(_ToBalance) + CDbl(BorrowAmount)
-        Dim NewToBalanceTemp As String = CDbl(_ToBalanceTemp) + CDbl(BorrowAmount)
-        Dim NewFromBalance As String = _FromBalance - BorrowAmount
-        Dim NewFromBalanceTemp As String = _FromBalanceTemp - BorrowAmount
         Dim resDate As String = sysDate
         Dim payDate As String = sysDate
         Dim payMoney As String = BorrowAmount

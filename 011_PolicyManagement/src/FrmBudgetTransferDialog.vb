@@ -234,10 +234,6 @@ Public Class FrmBudgetTransferDialog
 
         Dim TNFAMOUNT As String = Replace(txtTransferMoney.Text, ",", "")
         Dim TNFSTATUS As Integer = 1
-        Dim to_balance As String = CStr(CDbl(_ToBalance) + CDbl(TNFAMOUNT))
-        Dim to_balancetemp As String = CStr(CDbl(_ToBalanceTemp) + CDbl(TNFAMOUNT))
-        Dim from_balance As String = CStr(CDbl(_FromBalance) - CDbl(TNFAMOUNT))
-        Dim from_balancetemp As String = Replace(txtFromBalanceTempLast.Text, ",", "")
 
         Dim buyid As String = CStr(aa)
         Dim moveindate As String = CStr(aa)
