@@ -2,7 +2,7 @@ CREATE TABLE lib_ptuser (
     adminflag NUMBER,
     approveflag NUMBER,
     barcode VARCHAR2(255),
-    currentdeposit NUMBER,
+    currentdeposit NUMBER DEFAULT 0,
     dashboardflag NUMBER,
     ddlocationid NUMBER,
     email VARCHAR2(255),

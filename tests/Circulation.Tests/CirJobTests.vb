@@ -90,6 +90,21 @@ Public Class CirJobTests
     End Sub
 
     <Fact>
+    Public Sub APatronAddedWithNoDepositBorrows()
+        Reset("6001-1")
+        ' The columns the Patron screen's insert (PTUser.GetInsertUserSQL) writes: no currentdeposit.
+        db.Execute("insert into lib_ptuser (userid, username, barcode, memberid, pttypeid, locationid, userstatus, status, locked, priority, startdate, ddlocationid) " &
+                   "values (1009, 'p1009', 'P1009', 1001, 1, 1, 1, 1, '0', '0', '25600101', 1)")
+        Dim form = Session.OpenFromMenu(menu, "mnuNormalCheckout")
+        Ask("Yes", Sub()
+                       Enter(form, "txtPatroncode", "P1009")
+                       Enter(form, "txtBarcode", "CIR0001")
+                   End Sub)
+        Assert.Equal("1", Scalar("select count(*) from lib_circulation where itemid='6001-1' and userid=1009 and returndate is null"))
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub CheckingInAnOverdueItemChargesItsFineAndShelvesIt()
         Dim cirid = Lend("6001-2", "1002", 10, -3)
         Dim form = Session.OpenFromMenu(menu, "mnuCheckIN")
