@@ -218,6 +218,11 @@ Partial Public Class FrmInvoice
                 ' From here on, invdtemplateid holds the new copy's id. Later saves from this form
                 ' then go to the copy and not to the default it came from.
                 invdtemplateid = cmdS.Parameters(":ocirinvdtempid").Value.ToString
+                ' Its kind's name, by which Set as default (FrmPOCirManageInvoice.SetDefault) finds it.
+                cmdS.CommandText = "update lib_cirinvdtemplate t set cirfintype = (select f.cirfintypename from lib_cirfintype f where f.cirfintypeid = t.cirfintypeid) where cirinvdtempid = :cirinvdtempid"
+                cmdS.Parameters.Clear()
+                cmdS.Parameters.Add(":cirinvdtempid", invdtemplateid)
+                cmdS.ExecuteNonQuery()
                 cmdtran.Commit()
             Catch ex As Exception
                 cmdtran.Rollback()

@@ -81,6 +81,8 @@ Public Class FrmPOCirManageInvoice
         ' A template that is already the default is skipped, so no update runs.
         If lsvtemplate.SelectedItems(0).SubItems(5).Text = "1" Then Exit Sub
         SetDefault()
+        ' The list shows the new default, and its flags (read above) stay those of the table.
+        loadTemplate()
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -189,6 +191,8 @@ Public Class FrmPOCirManageInvoice
                     item.SubItems.Add(ptype)
                     item.SubItems.Add(row("locationnamethai").ToString)
                     item.SubItems.Add(row("setdefault").ToString)
+                    ' The print type's code (the paper label's 1, 2), which SetDefault matches.
+                    item.Tag = row("printtype").ToString
                     item.Group = grp
                     lsvtemplate.Items.Add(item)
                 Next
@@ -221,7 +225,7 @@ Public Class FrmPOCirManageInvoice
                     strSQL += " and printtype = :printtype"
                     com.Parameters.Clear()
                     com.Parameters.Add(":cirfintype", lsvtemplate.SelectedItems(0).SubItems(2).Text)
-                    com.Parameters.Add(":printtype", lsvtemplate.SelectedItems(0).SubItems(3).Text)
+                    com.Parameters.Add(":printtype", lsvtemplate.SelectedItems(0).Tag)
                     com.CommandText = strSQL
                     com.ExecuteNonQuery()
 

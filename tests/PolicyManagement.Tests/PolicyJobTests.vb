@@ -409,6 +409,24 @@ Partial Public Class PolicyJobTests
     End Sub
 
     <Fact>
+    Public Sub M11_SetAsDefaultLeavesOneDefaultOfTheKind()
+        ' A copy, made in the editor, of CL's overdue receipt on A4 (31, the default), then each set as default in turn.
+        Dim copy As New PolicyManagement.FrmInvoice(BelsaVik.OpenMode.NewMode, "31")
+        copy.Show()
+        Session.Answering("OK", Sub() Item(copy, "tsbSave").PerformClick())
+        copy.Close()
+        Dim id = Scalar("select max(cirinvdtempid) from lib_cirinvdtemplate where ownerofficer is not null")
+        Dim form = Open("mnuPOCirReciept")
+        Dim list = Session.Find(Of ListView)(form, "lsvtemplate")
+        For Each chosen In {id, "31"}
+            list.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(1).Text = chosen).Selected = True
+            Assert.Empty(Session.Answering("OK", Sub() list.ContextMenuStrip.Items("tmiDefault").PerformClick()))
+            Assert.Equal(chosen, Scalar("select listagg(cirinvdtempid, ',') within group (order by cirinvdtempid) from lib_cirinvdtemplate where cirfintypeid = 1 and printtype = '1' and setdefault = 1"))
+        Next
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub M12_OnlyTheChosenDeliveryFeeIsActive()
         Dim form = Open("mnuDDPolicy")
         Session.Find(Of TabControl)(form, "TabControl1").SelectedTab = Session.Find(Of TabPage)(form, "tpFee")
