@@ -259,13 +259,16 @@ Public Class AcqPolicy
     End Sub
 
     ''' <summary>
-    ''' The image of a unit in the tree: 2 the budget waits for allocation, 5 it has borrowed money
-    ''' not paid back, 4 it has lent money, 0 money left, 3 nothing left but it may borrow, 1 nothing
-    ''' left.
+    ''' The image of a unit in the tree: 3 it borrowed, this year or the year before, and has not
+    ''' paid it all back (the budget screen's ยืมงบประมาณ repays or lists it), 5 what it borrowed is
+    ''' paid back (คืนเงินยืม lists it), 2 nothing allocated to it yet, 4 it has lent money, 0 money
+    ''' left, 3 nothing left but it may borrow, 1 nothing left.
     ''' </summary>
     Public Function BudgetIcon(ByVal dr As DataRow) As Integer
-        If dr("status").ToString = "0" Then Return 2
-        If Val(dr("recborrmoney").ToString) > 0 Then Return 5
+        Dim paid = Result("select min(nvl(br.payflag, 0)) from lib_acqborrowing br, lib_acqunitpolicy uc where br.borrower = uc.upid and uc.unitid = :unitid and uc.budgetid in (:budgetid, :before)",
+                          New SQLParam(":unitid", dr("unitid").ToString), New SQLParam(":budgetid", dr("budgetid").ToString), New SQLParam(":before", CStr(Val(dr("budgetid").ToString) - 1)))
+        If paid <> "" Then Return If(paid = "0", 3, 5)
+        If Val(dr("amount").ToString) = 0 Then Return 2
         If Val(dr("lendmoney").ToString) > 0 Then Return 4
         If Val(dr("balance").ToString) > 0 AndAlso Val(dr("balancetemp").ToString) > 0 Then Return 0
         If dr("lendflag").ToString = "1" Then Return 3

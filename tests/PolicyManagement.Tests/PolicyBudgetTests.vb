@@ -238,4 +238,72 @@ Partial Public Class PolicyJobTests
         Assert.Equal("การยืมงบประมาณ|ขอแสดงความนับถือ|" & policy.GetBudgetName("1") & "|" & policy.GetBudgetName("2"),
                      String.Join("|", doc("subject"), doc("footer"), doc("fromname"), doc("toname")))
     End Sub
+
+    ''' <summary>
+    ''' Two budget years of their own: in the first (closed since) the arts faculty borrowed 1,760 from
+    ''' science and has not paid it back; the next waits for allocation, its structure copied and
+    ''' science and arts given 30,000 and 20,000. The units' upids by code, the next year and budget.
+    ''' </summary>
+    Private Function LentTheYearBefore() As Dictionary(Of String, String)
+        Dim k As New Dictionary(Of String, String)
+        Dim first = CLng(Scalar("select nvl(max(budgetid), 0) + 1 from lib_acqbudget"))
+        k("budget") = (first + 1).ToString
+        k("year") = (3001 + first).ToString
+        For Each b In {first, first + 1}
+            db.Execute("insert into lib_acqbudget (budgetid, year, status, copyflag, startdate, enddate, lastusedate) values (:b, :y, :s, 1, '25701001', '25710930', '25710930')",
+                       New SQLParam(":b", b.ToString), New SQLParam(":y", (3000 + b).ToString), New SQLParam(":s", If(b = first, "2", "0")))
+        Next
+        For Each u In {Tuple.Create("SCI0", first, 2, "", 100000), Tuple.Create("ART0", first, 3, "", 50000), Tuple.Create("LIB", first + 1, 1, "", 100000),
+                       Tuple.Create("SCI", first + 1, 2, "LIB", 30000), Tuple.Create("ART", first + 1, 3, "LIB", 20000)}
+            db.Execute("insert into lib_acqunitpolicy (budgetid, unitid, parentup, amount, balance, balancetemp, status, lendflag) values (:b, :u, :p, :a, :a2, :a3, 0, 1)",
+                       New SQLParam(":b", u.Item2.ToString), New SQLParam(":u", u.Item3.ToString), New SQLParam(":p", If(u.Item4 = "", "0", k(u.Item4))),
+                       New SQLParam(":a", u.Item5.ToString), New SQLParam(":a2", u.Item5.ToString), New SQLParam(":a3", u.Item5.ToString))
+            k(u.Item1) = Scalar("select upid from lib_acqunitpolicy where budgetid = :b and unitid = :u", New SQLParam(":b", u.Item2.ToString), New SQLParam(":u", u.Item3.ToString))
+        Next
+        db.Execute("insert into lib_acqborrowing (borid, borcode, borrower, lender, boramount, borstatus, bortype, officerid, payflag) values (:id, :code, :r, :l, 1760, 1, 1, 1, 0)",
+                   New SQLParam(":id", (900 + first).ToString), New SQLParam(":code", (900 + first).ToString), New SQLParam(":r", k("ART0")), New SQLParam(":l", k("SCI0")))
+        Return k
+    End Function
+
+    ''' <summary>An item of the budget screen's menu on the tree.</summary>
+    Private Function BudgetMenu(form As Form, name As String) As ToolStripItem
+        Return CType(form.GetType.GetProperty("msBudget", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form), ContextMenuStrip).Items(name)
+    End Function
+
+    ''' <summary>Clicks the menu item, fills the dialog of that type it opens and saves it, answering OK.</summary>
+    Private Function InDialog(Of T As Form)(item As ToolStripItem, fill As Action(Of T)) As List(Of String)
+        Dim tick As New Timer With {.Interval = 200}
+        AddHandler tick.Tick, Sub()
+                                  Dim d = Application.OpenForms.OfType(Of T).FirstOrDefault
+                                  If d Is Nothing OrElse Not d.Visible Then Return
+                                  tick.Stop()
+                                  fill(d)
+                                  Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                              End Sub
+        tick.Start()
+        Try
+            Return Session.Answering("OK", Sub() item.PerformClick())
+        Finally
+            tick.Stop()
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub M18_LastYearsLendingIsRepaidFromTheNextYearsBudgetOnce()
+        Dim k = LentTheYearBefore()
+        Dim form As New PolicyManagement.FrmBudgetManagement(k("year"), k("budget"), "0")
+        form.Show()
+        Dim tree = Session.Find(Of TreeView)(form, "trvBudget")
+        tree.SelectedNode = Nodes(tree).First(Function(n) CStr(n.Tag) = k("ART"))
+        Dim repay = BudgetMenu(form, "msBorrowing")
+        Assert.True(repay.Enabled)
+        Assert.Equal({"บันทึกข้อมูลเรียบร้อยแล้ว"}, InDialog(Of PolicyManagement.DlgClearBorrowing)(repay, Sub(d) Session.Find(Of DataGridView)(d, "dgvBorrow").Rows(0).Cells("Colcheck").Value = True))
+        ' The borrower's balance and ledger lose 1,760 (type 23), the lender's gain it (24), once; the loan is paid.
+        Dim moved = Function(unit As String, type As String) Val(Scalar("select balance from lib_acqunitpolicy where upid = :u", New SQLParam(":u", k(unit)))) & " " &
+                        Val(Scalar("select sum(realamount) from lib_acqtransaction where upid = :u and tstypeid = :t", New SQLParam(":u", k(unit)), New SQLParam(":t", type)))
+        Assert.Equal({"18240 -1760", "31760 1760"}, {moved("ART", "23"), moved("SCI", "24")})
+        Assert.Equal("1", Scalar("select payflag from lib_acqborrowing where borrower = :r", New SQLParam(":r", k("ART0"))))
+        Assert.False(repay.Enabled)
+        form.Close()
+    End Sub
 End Class
