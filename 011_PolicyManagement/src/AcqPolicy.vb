@@ -276,8 +276,8 @@ Public Class AcqPolicy
     End Function
 
     ''' <summary>
-    ''' Fills the tree with the units of a year, each node's Tag its upid; unitid, when given, roots
-    ''' the tree at that unit's policy row instead of the top units.
+    ''' Fills the tree with all the units of a year from the top units, each node's Tag its upid; the
+    ''' node selected before stays selected. unitid is the caller's selected unit: the tree stays whole.
     ''' </summary>
     Public Sub LoadBudgetStruct(ByVal year As String, ByVal unitid As String, ByVal trv As TreeView, ByVal imgIcon As ImageList)
         Dim selected As String = If(trv.SelectedNode Is Nothing, "", CStr(trv.SelectedNode.Tag))
@@ -286,7 +286,7 @@ Public Class AcqPolicy
         trv.ImageList = imgIcon
         Dim all = Rows("select " & UnitColumns & UnitTables & " and b.year = :year and uc.status <> 2 order by uc.upid", New SQLParam(":year", year))
         Dim name As String = If(BelsaVik.LocalSettings.Default.SysCulture = "en", "unitnameeng", "unitnamethai")
-        Dim roots = all.Select(If(unitid <> "" AndAlso unitid <> "0", "unitid = " & CLng(Val(unitid)), "parentup = 0"))
+        Dim roots = all.Select("parentup = 0")
         Dim found As TreeNode = Nothing
         Dim add As Action(Of TreeNodeCollection, DataRow) = Nothing
         add = Sub(nodes, dr)

@@ -306,4 +306,17 @@ Partial Public Class PolicyJobTests
         Assert.False(repay.Enabled)
         form.Close()
     End Sub
+
+    <Fact>
+    Public Sub M18_TheTreeStaysWholeAfterAUnitsDetailsAreSaved()
+        Dim k = LentTheYearBefore()
+        Dim form As New PolicyManagement.FrmBudgetManagement(k("year"), k("budget"), "0")
+        form.Show()
+        Dim tree = Session.Find(Of TreeView)(form, "trvBudget")
+        tree.SelectedNode = Nodes(tree).First(Function(n) CStr(n.Tag) = k("SCI"))
+        InDialog(Of PolicyManagement.DlgBudgetDetail)(BudgetMenu(form, "msDetail"), Sub(d) Session.Find(Of TextBox)(d, "txtAmount").Text = "35000")
+        Assert.Equal(35000.0, Val(Scalar("select amount from lib_acqunitpolicy where upid = :u", New SQLParam(":u", k("SCI")))))
+        Assert.Equal({k("LIB"), k("SCI"), k("ART")}, Nodes(tree).Select(Function(n) CStr(n.Tag)))
+        form.Close()
+    End Sub
 End Class
