@@ -319,4 +319,21 @@ Partial Public Class PolicyJobTests
         Assert.Equal({k("LIB"), k("SCI"), k("ART")}, Nodes(tree).Select(Function(n) CStr(n.Tag)))
         form.Close()
     End Sub
+
+    <Fact>
+    Public Sub M18_TheCopyDialogShowsTheSourceYearApartFromTheTarget()
+        Dim dialog As New PolicyManagement.DlgCopyBudgetStruct2("2570", 1, "1", "2571", "2", "0")
+        dialog.Show()
+        Dim rows As New List(Of String)
+        For Each side In {"S", "T"}
+            Dim states = {"wait", "open", "close", "before"}.Select(Function(s) Session.Find(Of RadioButton)(dialog, "rdn" & side & s)).ToList
+            Dim row = states(0).Parent
+            Dim table = TryCast(row.Parent, TableLayoutPanel)
+            rows.Add(If(table Is Nothing, "", table.GetControlFromPosition(0, table.GetRow(row)).Text) & " " &
+                     String.Join(",", states.Where(Function(r) r.Parent Is row).Select(Function(r) r.Text & If(r.Checked, "*", ""))))
+        Next
+        ' Each year's states in a row of their own, named by the label before them.
+        Assert.Equal({"สถานะปีต้นทาง รอจัดสรร,เปิดใช้งาน*,ปิดงบประมาณ,ใช้งบประมาณก่อนได้รับจัดสรร", "สถานะปีปลายทาง รอจัดสรร*,เปิดใช้งาน,ปิดงบประมาณ,ใช้งบประมาณก่อนได้รับจัดสรร"}, rows)
+        dialog.Close()
+    End Sub
 End Class
