@@ -259,13 +259,16 @@ Public Class AcqPolicy
     End Sub
 
     ''' <summary>
-    ''' The image of a unit in the tree: 2 the budget waits for allocation, 5 it has borrowed money
-    ''' not paid back, 4 it has lent money, 0 money left, 3 nothing left but it may borrow, 1 nothing
-    ''' left.
+    ''' The image of a unit in the tree: 3 it borrowed, this year or the year before, and has not
+    ''' paid it all back (the budget screen's ยืมงบประมาณ repays or lists it), 5 what it borrowed is
+    ''' paid back (คืนเงินยืม lists it), 2 nothing allocated to it yet, 4 it has lent money, 0 money
+    ''' left, 3 nothing left but it may borrow, 1 nothing left.
     ''' </summary>
     Public Function BudgetIcon(ByVal dr As DataRow) As Integer
-        If dr("status").ToString = "0" Then Return 2
-        If Val(dr("recborrmoney").ToString) > 0 Then Return 5
+        Dim paid = Result("select min(nvl(br.payflag, 0)) from lib_acqborrowing br, lib_acqunitpolicy uc where br.borrower = uc.upid and uc.unitid = :unitid and uc.budgetid in (:budgetid, :before)",
+                          New SQLParam(":unitid", dr("unitid").ToString), New SQLParam(":budgetid", dr("budgetid").ToString), New SQLParam(":before", CStr(Val(dr("budgetid").ToString) - 1)))
+        If paid <> "" Then Return If(paid = "0", 3, 5)
+        If Val(dr("amount").ToString) = 0 Then Return 2
         If Val(dr("lendmoney").ToString) > 0 Then Return 4
         If Val(dr("balance").ToString) > 0 AndAlso Val(dr("balancetemp").ToString) > 0 Then Return 0
         If dr("lendflag").ToString = "1" Then Return 3
@@ -273,8 +276,8 @@ Public Class AcqPolicy
     End Function
 
     ''' <summary>
-    ''' Fills the tree with the units of a year, each node's Tag its upid; unitid, when given, roots
-    ''' the tree at that unit's policy row instead of the top units.
+    ''' Fills the tree with all the units of a year from the top units, each node's Tag its upid; the
+    ''' node selected before stays selected. unitid is the caller's selected unit: the tree stays whole.
     ''' </summary>
     Public Sub LoadBudgetStruct(ByVal year As String, ByVal unitid As String, ByVal trv As TreeView, ByVal imgIcon As ImageList)
         Dim selected As String = If(trv.SelectedNode Is Nothing, "", CStr(trv.SelectedNode.Tag))
@@ -283,7 +286,7 @@ Public Class AcqPolicy
         trv.ImageList = imgIcon
         Dim all = Rows("select " & UnitColumns & UnitTables & " and b.year = :year and uc.status <> 2 order by uc.upid", New SQLParam(":year", year))
         Dim name As String = If(BelsaVik.LocalSettings.Default.SysCulture = "en", "unitnameeng", "unitnamethai")
-        Dim roots = all.Select(If(unitid <> "" AndAlso unitid <> "0", "unitid = " & CLng(Val(unitid)), "parentup = 0"))
+        Dim roots = all.Select("parentup = 0")
         Dim found As TreeNode = Nothing
         Dim add As Action(Of TreeNodeCollection, DataRow) = Nothing
         add = Sub(nodes, dr)
