@@ -147,6 +147,11 @@ Partial Public Class FrmShowDocument
             row("payamount") = CDbl(dt.Rows(i)("payamount").ToString).ToString("#,##0.00")
             row("payfee") = CDbl(dt.Rows(i)("payfee").ToString).ToString("#,##0.00")
             row("paydetail") = dt.Rows(i)("paydetail").ToString
+            row("PAYTYPETH") = dt.Rows(i)("PAYTYPETH").ToString
+            row("paydate") = dt.Rows(i)("paydate").ToString
+            row("freqdesc") = dt.Rows(i)("freqdesc").ToString
+            row("acqbibid") = dt.Rows(i)("acqbibid").ToString
+            row("no") = (i + 1).ToString
             ' The query names the registration's vendor publisher; the letter reads vdname.
             row("vdname") = dt.Rows(i)("publisher").ToString
             row("title") = dt.Rows(i)("title").ToString
@@ -322,6 +327,12 @@ Partial Public Class FrmShowDocument
             row("payfee") = CDbl(dt.Rows(i)("fee").ToString).ToString("#,##0.00")
             row("PAYTYPETH") = dt.Rows(i)("PAYTYPETH").ToString
             row("paydetail") = dt.Rows(i)("paydetail").ToString
+            row("paydate") = dt.Rows(i)("paydate").ToString
+            row("freqdesc") = dt.Rows(i)("freqdesc").ToString
+            row("acqbibid") = dt.Rows(i)("acqbibid").ToString
+            row("no") = (i + 1).ToString
+            row("vdname") = dt.Rows(i)("publisher").ToString
+            row("footer") = Regex.Unescape(Replace(dt.Rows(i)("footer").ToString, "<br>", "\r\n"))
             row("title") = dt.Rows(i)("title").ToString
             row("issn") = dt.Rows(i)("isbn").ToString
             row("startissue") = dt.Rows(i)("startissue").ToString

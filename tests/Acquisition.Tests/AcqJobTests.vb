@@ -344,7 +344,7 @@ Public Class AcqJobTests
         ' The seeded journal waits for its letter (900), paid in cash, while the subscriptions page loads its rows.
         db.Execute("update lib_acqitem set processid = 900 where acqitemid = 900")
         ' Its vendor chosen at registration is vendor 4 (the title's publisher is vendor 2).
-        db.Execute("update lib_acqsrlregister set paytypeid = 0, vdid = 4 where regid = 900")
+        db.Execute("update lib_acqsrlregister set paytypeid = 0, vdid = 4, paydate = '25700105', paydetail = 'cash' where regid = 900")
         ' A second journal (990) waits beside it: one letter for both.
         For Each t In {"lib_acqbib", "lib_acqitem", "lib_acqsrlregister"}
             db.Execute("create table t25 as select * from " & t & " where acqbibid = 900")
@@ -366,6 +366,8 @@ Public Class AcqJobTests
             Assert.Equal(2, rows.Rows.Count)
             ' The letter and its envelope go to the registration's vendor.
             Assert.All(rows.Rows.Cast(Of DataRow), Sub(r) Assert.Equal("บริษัท ฐานข้อมูลวิชาการ จำกัด", CStr(r("vdname"))))
+            ' Every column of the letter is filled (pay type, frequency, title id, pay date and number were empty).
+            Assert.All(rows.Columns.Cast(Of DataColumn), Sub(c) Assert.True(rows.Rows.Cast(Of DataRow).All(Function(r) Convert.ToString(r(c)) <> ""), c.ColumnName))
             Assert.Equal("เรียน คุณปรีชา ข้อมูล|88 ถนนสีลม เขตบางรัก|10500", CStr(envelope("docto")) & "|" & CStr(envelope("addrto")).Split({vbCrLf}, StringSplitOptions.None)(0) & "|" & CStr(envelope("postcodeto")))
             Assert.True(Scalar("select count(*) from lib_acqitem where acqitemid in (900, 990) and processid = 901") = "2", String.Join(" | ", asked))
             form.Close()
@@ -374,7 +376,7 @@ Public Class AcqJobTests
                 db.Execute("delete from " & t & " where acqbibid = 990")
             Next
             db.Execute("update lib_acqitem set processid = 902 where acqitemid = 900")
-            db.Execute("update lib_acqsrlregister set paytypeid = null, vdid = 2 where regid = 900")
+            db.Execute("update lib_acqsrlregister set paytypeid = null, vdid = 2, paydate = null, paydetail = null where regid = 900")
         End Try
     End Sub
 

@@ -237,6 +237,8 @@ Public Class RollBackTypePolicyMailSerialTests
                                 Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
                                 Session.Find(Of TextBox)(d, "txtYear").Text = "2570"
                                 Session.Find(Of TextBox)(d, "txtNoYear").Text = "1"
+                                Session.Find(Of TextBox)(d, "txtStartIssue").Text = "v.15 no.1"
+                                Session.Find(Of TextBox)(d, "txtPayDetail").Text = "cash"
                                 For Each money In {"txtFee", "txtPayAmount", "txtPayFee"}
                                     Session.Find(Of TextBox)(d, money).Text = If(money = "txtPayFee", "0", "3200")
                                 Next
@@ -255,8 +257,15 @@ Public Class RollBackTypePolicyMailSerialTests
         row = letters.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ColACQBIBID").Value) = "900")
         row.Cells(0).Value = True
         letters.CurrentCell = row.Cells("ColitemTitle")
-        asked = Run("OK", Sub() Session.Raise(waiting, "tsbPrint_Click", Nothing, EventArgs.Empty))
+        Dim rows As DataTable = Nothing
+        Dim letter = New Dictionary(Of String, Action(Of Form)) From {{"FrmShowDocument", Sub(d)
+                                                                                             rows = Field(Of Object)(d, "ReportViewer1").LocalReport.DataSources(0).Value
+                                                                                             d.DialogResult = DialogResult.OK
+                                                                                         End Sub}}
+        asked = Run("OK", Sub() Session.Raise(waiting, "tsbPrint_Click", Nothing, EventArgs.Empty), letter)
         Assert.Equal("FrmShowDocument", asked(0))
+        ' Every column of the renewal letter is filled (vendor, title id, frequency, pay date, footer and number were empty).
+        Assert.All(rows.Columns.Cast(Of DataColumn), Sub(c) Assert.True(Convert.ToString(rows.Rows(0)(c)) <> "", c.ColumnName))
         Assert.Equal("905", Scalar("select processid from lib_acqitem where acqitemid = 900"))
         Assert.Equal(2, tabs.SelectedIndex)
         ' The renewed membership, on the page the letter leads to.
