@@ -5,7 +5,7 @@ CREATE TABLE lib_acqsrlregister (
     acqmethod VARCHAR2(255),
     fee VARCHAR2(255),
     freqid VARCHAR2(10),
-    isfirstregis NUMBER,
+    isfirstregis NUMBER DEFAULT 1,
     lastupdate VARCHAR2(30),
     locationid NUMBER,
     note CLOB,

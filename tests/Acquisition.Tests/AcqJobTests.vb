@@ -336,6 +336,8 @@ Public Class AcqJobTests
         Dim asked = Run("Yes", Sub() Session.Raise(page, "tsbNew_Click", Nothing, EventArgs.Empty), fill)
         Assert.Contains("โปรดระบุ ISSN", asked)
         Assert.True(Scalar("select count(*) from lib_acqitem i join lib_acqbib b on i.acqbibid = b.acqbibid where b.title = 'วารสารการจัดการสารสนเทศ'") <> "0", String.Join(" | ", asked))
+        ' Its registration is a first one, as the renewal list asks (it was left empty, so it never came due).
+        Assert.Equal("1", Scalar("select r.isfirstregis from lib_acqsrlregister r join lib_acqbib b on r.acqbibid = b.acqbibid where b.title = 'วารสารการจัดการสารสนเทศ'"))
         form.Close()
     End Sub
 
