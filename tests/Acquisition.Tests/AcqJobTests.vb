@@ -562,6 +562,10 @@ Public Class AcqJobTests
         Assert.All(shown, Sub(t) Assert.Matches("[\u0E00-\u0E7F]", t))
         Dim search = Field(Of Button)(form, "btnSearch")
         Assert.True(search.Bottom <= search.Parent.ClientSize.Height, search.Bottom & " > " & search.Parent.ClientSize.Height)
+        ' Each date reads in full, however Mono sizes the column to its cells (on the screen it kept
+        ' the header's few pixels: "15…").
+        Dim dated = grid.Columns("Colactdate")
+        Assert.All(grid.Rows.Cast(Of DataGridViewRow), Sub(r) Assert.True(dated.MinimumWidth > TextRenderer.MeasureText(CStr(r.Cells(dated.Index).Value), grid.Font).Width, dated.MinimumWidth & ": " & CStr(r.Cells(dated.Index).Value)))
         form.Close()
     End Sub
 
