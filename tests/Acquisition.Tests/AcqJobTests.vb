@@ -336,6 +336,8 @@ Public Class AcqJobTests
         Dim asked = Run("Yes", Sub() Session.Raise(page, "tsbNew_Click", Nothing, EventArgs.Empty), fill)
         Assert.Contains("โปรดระบุ ISSN", asked)
         Assert.True(Scalar("select count(*) from lib_acqitem i join lib_acqbib b on i.acqbibid = b.acqbibid where b.title = 'วารสารการจัดการสารสนเทศ'") <> "0", String.Join(" | ", asked))
+        ' Its registration is a first one, as the renewal list asks (it was left empty, so it never came due).
+        Assert.Equal("1", Scalar("select r.isfirstregis from lib_acqsrlregister r join lib_acqbib b on r.acqbibid = b.acqbibid where b.title = 'วารสารการจัดการสารสนเทศ'"))
         form.Close()
     End Sub
 
@@ -344,7 +346,7 @@ Public Class AcqJobTests
         ' The seeded journal waits for its letter (900), paid in cash, while the subscriptions page loads its rows.
         db.Execute("update lib_acqitem set processid = 900 where acqitemid = 900")
         ' Its vendor chosen at registration is vendor 4 (the title's publisher is vendor 2).
-        db.Execute("update lib_acqsrlregister set paytypeid = 0, vdid = 4 where regid = 900")
+        db.Execute("update lib_acqsrlregister set paytypeid = 0, vdid = 4, paydate = '25700105', paydetail = 'cash' where regid = 900")
         ' A second journal (990) waits beside it: one letter for both.
         For Each t In {"lib_acqbib", "lib_acqitem", "lib_acqsrlregister"}
             db.Execute("create table t25 as select * from " & t & " where acqbibid = 900")
@@ -366,6 +368,8 @@ Public Class AcqJobTests
             Assert.Equal(2, rows.Rows.Count)
             ' The letter and its envelope go to the registration's vendor.
             Assert.All(rows.Rows.Cast(Of DataRow), Sub(r) Assert.Equal("บริษัท ฐานข้อมูลวิชาการ จำกัด", CStr(r("vdname"))))
+            ' Every column of the letter is filled (pay type, frequency, title id, pay date and number were empty).
+            Assert.All(rows.Columns.Cast(Of DataColumn), Sub(c) Assert.True(rows.Rows.Cast(Of DataRow).All(Function(r) Convert.ToString(r(c)) <> ""), c.ColumnName))
             Assert.Equal("เรียน คุณปรีชา ข้อมูล|88 ถนนสีลม เขตบางรัก|10500", CStr(envelope("docto")) & "|" & CStr(envelope("addrto")).Split({vbCrLf}, StringSplitOptions.None)(0) & "|" & CStr(envelope("postcodeto")))
             Assert.True(Scalar("select count(*) from lib_acqitem where acqitemid in (900, 990) and processid = 901") = "2", String.Join(" | ", asked))
             form.Close()
@@ -374,7 +378,7 @@ Public Class AcqJobTests
                 db.Execute("delete from " & t & " where acqbibid = 990")
             Next
             db.Execute("update lib_acqitem set processid = 902 where acqitemid = 900")
-            db.Execute("update lib_acqsrlregister set paytypeid = null, vdid = 2 where regid = 900")
+            db.Execute("update lib_acqsrlregister set paytypeid = null, vdid = 2, paydate = null, paydetail = null where regid = 900")
         End Try
     End Sub
 
@@ -558,6 +562,10 @@ Public Class AcqJobTests
         Assert.All(shown, Sub(t) Assert.Matches("[\u0E00-\u0E7F]", t))
         Dim search = Field(Of Button)(form, "btnSearch")
         Assert.True(search.Bottom <= search.Parent.ClientSize.Height, search.Bottom & " > " & search.Parent.ClientSize.Height)
+        ' Each date reads in full, however Mono sizes the column to its cells (on the screen it kept
+        ' the header's few pixels: "15…").
+        Dim dated = grid.Columns("Colactdate")
+        Assert.All(grid.Rows.Cast(Of DataGridViewRow), Sub(r) Assert.True(dated.MinimumWidth > TextRenderer.MeasureText(CStr(r.Cells(dated.Index).Value), grid.Font).Width, dated.MinimumWidth & ": " & CStr(r.Cells(dated.Index).Value)))
         form.Close()
     End Sub
 
