@@ -40,7 +40,6 @@ Partial Class DlgCopyBudgetStruct
         Me.rdnSclose = New System.Windows.Forms.RadioButton()
         Me.rdnSopen = New System.Windows.Forms.RadioButton()
         Me.btnViewStruct = New System.Windows.Forms.Button()
-        Me.FlowLayoutPanel1 = New System.Windows.Forms.FlowLayoutPanel()
         Me.rdnTwait = New System.Windows.Forms.RadioButton()
         Me.Panel2 = New System.Windows.Forms.Panel()
         Me.rdnTbefore = New System.Windows.Forms.RadioButton()
@@ -51,7 +50,6 @@ Partial Class DlgCopyBudgetStruct
         Me.grbDetail.SuspendLayout()
         Me.TableLayoutPanel1.SuspendLayout()
         Me.Panel1.SuspendLayout()
-        Me.FlowLayoutPanel1.SuspendLayout()
         Me.Panel2.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -94,17 +92,15 @@ Partial Class DlgCopyBudgetStruct
         'TableLayoutPanel1
         '
         resources.ApplyResources(Me.TableLayoutPanel1, "TableLayoutPanel1")
-        Me.TableLayoutPanel1.Controls.Add(Me.rdnSbefore, 2, 4)
         Me.TableLayoutPanel1.Controls.Add(Me.Label1, 0, 0)
-        Me.TableLayoutPanel1.Controls.Add(Me.Label2, 0, 1)
         Me.TableLayoutPanel1.Controls.Add(Me.txtSourceYear, 1, 0)
-        Me.TableLayoutPanel1.Controls.Add(Me.txtTargetYear, 1, 1)
-        Me.TableLayoutPanel1.Controls.Add(Me.Label4, 0, 4)
-        Me.TableLayoutPanel1.Controls.Add(Me.Label3, 0, 3)
-        Me.TableLayoutPanel1.Controls.Add(Me.Panel1, 1, 3)
         Me.TableLayoutPanel1.Controls.Add(Me.btnViewStruct, 2, 0)
-        Me.TableLayoutPanel1.Controls.Add(Me.FlowLayoutPanel1, 1, 4)
-        Me.TableLayoutPanel1.Controls.Add(Me.Panel2, 2, 3)
+        Me.TableLayoutPanel1.Controls.Add(Me.Label3, 0, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.Panel1, 1, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.Label2, 0, 2)
+        Me.TableLayoutPanel1.Controls.Add(Me.txtTargetYear, 1, 2)
+        Me.TableLayoutPanel1.Controls.Add(Me.Label4, 0, 3)
+        Me.TableLayoutPanel1.Controls.Add(Me.Panel2, 1, 3)
         Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
         '
         'rdnSbefore
@@ -150,9 +146,11 @@ Partial Class DlgCopyBudgetStruct
         'Panel1
         '
         Me.Panel1.Controls.Add(Me.rdnSwait)
-        Me.Panel1.Controls.Add(Me.rdnSclose)
         Me.Panel1.Controls.Add(Me.rdnSopen)
+        Me.Panel1.Controls.Add(Me.rdnSclose)
+        Me.Panel1.Controls.Add(Me.rdnSbefore)
         resources.ApplyResources(Me.Panel1, "Panel1")
+        Me.TableLayoutPanel1.SetColumnSpan(Me.Panel1, 2)
         Me.Panel1.Name = "Panel1"
         '
         'rdnSwait
@@ -179,12 +177,6 @@ Partial Class DlgCopyBudgetStruct
         Me.btnViewStruct.Name = "btnViewStruct"
         Me.btnViewStruct.UseVisualStyleBackColor = True
         '
-        'FlowLayoutPanel1
-        '
-        Me.FlowLayoutPanel1.Controls.Add(Me.rdnTwait)
-        resources.ApplyResources(Me.FlowLayoutPanel1, "FlowLayoutPanel1")
-        Me.FlowLayoutPanel1.Name = "FlowLayoutPanel1"
-        '
         'rdnTwait
         '
         resources.ApplyResources(Me.rdnTwait, "rdnTwait")
@@ -193,10 +185,12 @@ Partial Class DlgCopyBudgetStruct
         '
         'Panel2
         '
-        Me.Panel2.Controls.Add(Me.rdnTbefore)
-        Me.Panel2.Controls.Add(Me.rdnTclose)
+        Me.Panel2.Controls.Add(Me.rdnTwait)
         Me.Panel2.Controls.Add(Me.rdnTopen)
+        Me.Panel2.Controls.Add(Me.rdnTclose)
+        Me.Panel2.Controls.Add(Me.rdnTbefore)
         resources.ApplyResources(Me.Panel2, "Panel2")
+        Me.TableLayoutPanel1.SetColumnSpan(Me.Panel2, 2)
         Me.Panel2.Name = "Panel2"
         '
         'rdnTbefore
@@ -231,8 +225,6 @@ Partial Class DlgCopyBudgetStruct
         Me.TableLayoutPanel1.PerformLayout()
         Me.Panel1.ResumeLayout(False)
         Me.Panel1.PerformLayout()
-        Me.FlowLayoutPanel1.ResumeLayout(False)
-        Me.FlowLayoutPanel1.PerformLayout()
         Me.Panel2.ResumeLayout(False)
         Me.Panel2.PerformLayout()
         Me.ResumeLayout(False)
@@ -260,5 +252,4 @@ Partial Class DlgCopyBudgetStruct
     Friend WithEvents rdnTopen As System.Windows.Forms.RadioButton
     Friend WithEvents btnSave As System.Windows.Forms.Button
     Friend WithEvents btnCancel As System.Windows.Forms.Button
-    Friend WithEvents FlowLayoutPanel1 As System.Windows.Forms.FlowLayoutPanel
 End Class

@@ -320,9 +320,11 @@ Partial Public Class PolicyJobTests
         form.Close()
     End Sub
 
-    <Fact>
-    Public Sub M18_TheCopyDialogShowsTheSourceYearApartFromTheTarget()
-        Dim dialog As New PolicyManagement.DlgCopyBudgetStruct2("2570", 1, "1", "2571", "2", "0")
+    <Theory>
+    <InlineData(GetType(PolicyManagement.DlgCopyBudgetStruct))>
+    <InlineData(GetType(PolicyManagement.DlgCopyBudgetStruct2))>
+    Public Sub M18_TheCopyDialogShowsTheSourceYearApartFromTheTarget(copyDialog As Type)
+        Dim dialog = CType(Activator.CreateInstance(copyDialog, "2570", 1, "1", "2571", "2", "0"), Form)
         dialog.Show()
         Dim rows As New List(Of String)
         For Each side In {"S", "T"}
