@@ -338,4 +338,16 @@ Partial Public Class PolicyJobTests
         Assert.Equal({"สถานะปีต้นทาง รอจัดสรร,เปิดใช้งาน*,ปิดงบประมาณ,ใช้งบประมาณก่อนได้รับจัดสรร", "สถานะปีปลายทาง รอจัดสรร*,เปิดใช้งาน,ปิดงบประมาณ,ใช้งบประมาณก่อนได้รับจัดสรร"}, rows)
         dialog.Close()
     End Sub
+
+    <Fact>
+    Public Sub M18_TheBudgetScreenShowsItsYearsStatusInFullOnOpen()
+        Dim k = LentTheYearBefore()
+        Dim form As New PolicyManagement.FrmBudgetManagement(k("year"), k("budget"), "0")
+        form.Show()
+        Dim status = Session.Find(Of Label)(form, "lblBudgetStatus")
+        Assert.Equal("สถานะงบประมาณ : รอจัดสรรงบประมาณ", status.Text)
+        ' The whole text fits in the year's row, which ends at the left panel's edge.
+        Assert.InRange(status.Left + status.PreferredWidth, 0, status.Parent.ClientSize.Width)
+        form.Close()
+    End Sub
 End Class
