@@ -320,9 +320,11 @@ Partial Public Class PolicyJobTests
         form.Close()
     End Sub
 
-    <Fact>
-    Public Sub M18_TheCopyDialogShowsTheSourceYearApartFromTheTarget()
-        Dim dialog As New PolicyManagement.DlgCopyBudgetStruct2("2570", 1, "1", "2571", "2", "0")
+    <Theory>
+    <InlineData(GetType(PolicyManagement.DlgCopyBudgetStruct))>
+    <InlineData(GetType(PolicyManagement.DlgCopyBudgetStruct2))>
+    Public Sub M18_TheCopyDialogShowsTheSourceYearApartFromTheTarget(copyDialog As Type)
+        Dim dialog = CType(Activator.CreateInstance(copyDialog, "2570", 1, "1", "2571", "2", "0"), Form)
         dialog.Show()
         Dim rows As New List(Of String)
         For Each side In {"S", "T"}
@@ -335,5 +337,17 @@ Partial Public Class PolicyJobTests
         ' Each year's states in a row of their own, named by the label before them.
         Assert.Equal({"สถานะปีต้นทาง รอจัดสรร,เปิดใช้งาน*,ปิดงบประมาณ,ใช้งบประมาณก่อนได้รับจัดสรร", "สถานะปีปลายทาง รอจัดสรร*,เปิดใช้งาน,ปิดงบประมาณ,ใช้งบประมาณก่อนได้รับจัดสรร"}, rows)
         dialog.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M18_TheBudgetScreenShowsItsYearsStatusInFullOnOpen()
+        Dim k = LentTheYearBefore()
+        Dim form As New PolicyManagement.FrmBudgetManagement(k("year"), k("budget"), "0")
+        form.Show()
+        Dim status = Session.Find(Of Label)(form, "lblBudgetStatus")
+        Assert.Equal("สถานะงบประมาณ : รอจัดสรรงบประมาณ", status.Text)
+        ' The whole text fits in the year's row, which ends at the left panel's edge.
+        Assert.InRange(status.Left + status.PreferredWidth, 0, status.Parent.ClientSize.Width)
+        form.Close()
     End Sub
 End Class
