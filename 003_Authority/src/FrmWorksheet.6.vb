@@ -151,7 +151,7 @@ Partial Public Class FrmWorksheet
         Next
 
         If Not m_150 Then
-            Me.dgvErrorList.Rows.Add(dtAuth.Rows(0).Item("authsymbol"), "1xx", "1ไม่มีการลงรายการ tag สำคัญ (1XX)", "", "", "1ไม่มีการลงรายการ tag สำคัญ (1XX)")
+            Me.dgvErrorList.Rows.Add(dtAuth.Rows(0).Item("authsymbol"), "", "1xx", "1ไม่มีการลงรายการ tag สำคัญ (1XX)", "", "0", "1ไม่มีการลงรายการ tag สำคัญ (1XX)")
             chkErr = True
         End If
 

@@ -92,6 +92,10 @@ Public Class AuthorityJobTests
         Combo(worksheet, "tscType").SelectedIndex = 2
         Dim tags = Combo(worksheet, "tscTag")
         tags.SelectedItem = tags.Items.Cast(Of String).Single(Function(t) t.StartsWith("150"))
+        ' Saved before its 150 is added, the record is refused with the error list's line for the missing 1XX.
+        Session.Answering("OK", Sub() Session.Raise(worksheet, "btnSaveRecord_Click", Nothing, EventArgs.Empty))
+        Dim missing = Grid(worksheet, "dgvErrorList").Rows(0)
+        Assert.Equal({"1xx", "ไม่มีการลงรายการ tag สำคัญ (1XX)"}, {"Tag", "Detail"}.Select(Function(c) CStr(missing.Cells(c).Value)))
         AddTag(worksheet, "150", "$a" & heading & "$xBehavior")
         AddTag(worksheet, "670", "$aField guide")
         Session.Answering("OK", Sub() Session.Raise(worksheet, "btnSaveRecord_Click", Nothing, EventArgs.Empty))
