@@ -30,7 +30,7 @@ namespace BelsaVik
 		private ArrowState Arrow = ArrowState.Normal;
 
 		/// <summary>
-		/// Backing delegate for ButtonClick; nothing in this class raises it.
+		/// Backing delegate for ButtonClick; raised from OnClick when the button part is clicked.
 		/// </summary>
 		[DebuggerBrowsable(DebuggerBrowsableState.Never)]
 		EventHandler ButtonClickEvent;
@@ -76,9 +76,9 @@ namespace BelsaVik
 		{
 			get
 			{
-				// Returns 8 when the field is zero or negative, but genImage and GetImageRect read
-				// _SplitHeight directly, so a non-positive value set here still reaches the
-				// drawing code.
+				// Returns 8 when the field is zero or negative; genImage reads this property, but
+				// GetImageRect reads _SplitHeight directly, so a non-positive value set here still
+				// reaches the strip layout.
 				return ((((_SplitHeight <= 0)) ? (8) : (_SplitHeight)));
 			}
 			set
@@ -98,9 +98,9 @@ namespace BelsaVik
 		{
 			get
 			{
-				// Returns 8 when the field is zero or negative, but genImage and GetImageRect read
-				// _SplitWidth directly, so a non-positive value set here still reaches the drawing
-				// code.
+				// Returns 8 when the field is zero or negative; genImage reads this property, but
+				// GetImageRect reads _SplitWidth directly, so a non-positive value set here still
+				// reaches the strip layout.
 				return ((((_SplitWidth <= 0)) ? (8) : (_SplitWidth)));
 			}
 			set
@@ -320,8 +320,8 @@ namespace BelsaVik
 		private Bitmap genImage(ArrowState state)
 		{
 			// local variables
-			int h = _SplitHeight;
-			int w = _SplitWidth;
+			int h = SplitHeight;
+			int w = SplitWidth;
 
 			// border check
 			int m = w - 3;
@@ -574,9 +574,17 @@ namespace BelsaVik
 			{
 				// A click released over the arrow opens the menu only, so the main click handlers
 				// do not also run.
-				if (!IsMouseInSplit()) base.OnClick(e);
+				if (!IsMouseInSplit())
+				{
+					base.OnClick(e);
+					EventFire(ButtonClickEvent, e);
+				}
 			}
-			else base.OnClick(e);
+			else
+			{
+				base.OnClick(e);
+				EventFire(ButtonClickEvent, e);
+			}
 		}
 
 		protected override void OnPaint(PaintEventArgs e)
@@ -592,9 +600,11 @@ namespace BelsaVik
 				if (_ShowSplitButton)
 				{
 					Rectangle loc = GetImageRect();
-					// getSplitImages returns null when drawing fails, and DrawImage throws on a
-					// null image.
-					e.Graphics.DrawImage(getSplitImages(), loc);
+					// getSplitImages returns null when drawing fails, and then the arrow is
+					// skipped.
+					Bitmap img = getSplitImages();
+					if (img != null)
+						e.Graphics.DrawImage(img, loc);
 				}
 
 				// if this button is set to setState, draw a gray rectangel around the containing control.
