@@ -198,7 +198,7 @@ namespace BelsaVik
 		//This returns images when ShowSplitButton is set to True
 		private Bitmap getSplitImages()
 		{
-			Bitmap strRet = null;
+			Bitmap splitImage = null;
 			int width;
 			int height;
 			Rectangle loc;
@@ -232,7 +232,7 @@ namespace BelsaVik
 									g.DrawImage(split, new Point(width - split.Width - 1, 1));
 									break;
 							}
-							strRet = imgs;
+							splitImage = imgs;
 						}
 						break;
 
@@ -255,7 +255,7 @@ namespace BelsaVik
 									g.DrawImage(split, new Point(1, height - split.Height - 1));
 									break;
 							}
-							strRet = imgs;
+							splitImage = imgs;
 						}
 						break;
 
@@ -278,7 +278,7 @@ namespace BelsaVik
 									g.DrawImage(split, new Point(2, height - split.Height - 1));
 									break;
 							}
-							strRet = imgs;
+							splitImage = imgs;
 						}
 						break;
 
@@ -301,7 +301,7 @@ namespace BelsaVik
 									g.DrawImage(split, new Point(width - split.Width - 1, 1));
 									break;
 							}
-							strRet = imgs;
+							splitImage = imgs;
 						}
 						break;
 					default:
@@ -310,10 +310,10 @@ namespace BelsaVik
 			}
 			catch (Exception ex)
 			{
-				Debug.WriteLine(string.Format("Exception in InitDefaultSplitImages().  Exception = {0}", ex.ToString()));
-				strRet = null;
+				Debug.WriteLine(string.Format("Exception in getSplitImages().  Exception = {0}", ex.ToString()));
+				splitImage = null;
 			}
-			return strRet;
+			return splitImage;
 		}
 
 		//This generates the triangle image
