@@ -79,7 +79,7 @@ namespace BelsaVik
 				// Returns 8 when the field is zero or negative; genImage reads this property, but
 				// GetImageRect reads _SplitHeight directly, so a non-positive value set here still
 				// reaches the strip layout.
-				return ((((_SplitHeight <= 0)) ? (8) : (_SplitHeight)));
+				return _SplitHeight <= 0 ? 8 : _SplitHeight;
 			}
 			set
 			{
@@ -101,7 +101,7 @@ namespace BelsaVik
 				// Returns 8 when the field is zero or negative; genImage reads this property, but
 				// GetImageRect reads _SplitWidth directly, so a non-positive value set here still
 				// reaches the strip layout.
-				return ((((_SplitWidth <= 0)) ? (8) : (_SplitWidth)));
+				return _SplitWidth <= 0 ? 8 : _SplitWidth;
 			}
 			set
 			{
@@ -425,7 +425,7 @@ namespace BelsaVik
 		{
 			// Uses the current cursor position instead of event coordinates, so event handlers
 			// that do not carry a point can also call it.
-			return (GetImageRect().Contains(this.PointToClient(Control.MousePosition)) ? true : false);
+			return GetImageRect().Contains(this.PointToClient(Control.MousePosition));
 		}
 
 		/// <summary>
@@ -434,7 +434,6 @@ namespace BelsaVik
 		/// </summary>
 		private Rectangle GetImageRect()
 		{
-			Rectangle strRet;
 			int x = 0;
 			int y = 0;
 			int w = _SplitWidth;
@@ -471,8 +470,7 @@ namespace BelsaVik
 			// running one pixel past the client edge.
 			if (x > 0) x -= 1;
 			if (y > 0) y -= 1;
-			strRet = new Rectangle(x, y, w, h);
-			return strRet;
+			return new Rectangle(x, y, w, h);
 		}
 
 		#endregion
