@@ -321,7 +321,7 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
         Next
 
         Dim CustomControl As New AdvancedControl(maxNum)
-        Dim rowMenus As New ab(Nothing) With {.iv = Me, .iu = CustomControl}
+        Dim rowMenus As New AdvancedRowMenus(Nothing) With {.SearchForm = Me, .Row = CustomControl}
 
         ' UpdateCommand and the delete and insert handlers rely on this column order: 0 boolean, 1
         ' Not, 2 field, 3 operator, 4 value, 5 group, 6 delete, 7 insert.
