@@ -568,21 +568,12 @@ namespace BelsaVik
 			// A disabled button never raises Click.
 			if (!this.Enabled)
 				return;
-			if (_ShowSplitButton)
-			{
-				// A click released over the arrow opens the menu only, so the main click handlers
-				// do not also run.
-				if (!IsMouseInSplit())
-				{
-					base.OnClick(e);
-					EventFire(ButtonClickEvent, e);
-				}
-			}
-			else
-			{
-				base.OnClick(e);
-				EventFire(ButtonClickEvent, e);
-			}
+			// A click released over the arrow opens the menu only, so the main click handlers do
+			// not also run.
+			if (_ShowSplitButton && IsMouseInSplit())
+				return;
+			base.OnClick(e);
+			EventFire(ButtonClickEvent, e);
 		}
 
 		protected override void OnPaint(PaintEventArgs e)
