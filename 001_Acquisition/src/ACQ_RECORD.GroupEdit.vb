@@ -543,7 +543,7 @@ Partial Public Class ACQ_RECORD
                     ' without repeats.
                     Dim paramName As String = "acqid" & params.Count
                     If Not check Then
-                        SQL &= String.Format("rec.acqrecid = :{0} ", paramName)
+                        SQL &= String.Format("(rec.acqrecid = :{0} ", paramName)
                         check = True
                     Else
                         SQL &= String.Format("OR rec.acqrecid = :{0} ", paramName)
@@ -551,6 +551,7 @@ Partial Public Class ACQ_RECORD
                     params.Add(paramName, CStr(item))
 
                 Next
+                SQL &= ")"
             Else
                 SQL &= "rec.acqrecid = :acqid"
                 params.Add("acqid", acqrecid)

@@ -215,4 +215,18 @@ Public Class WorklistGiftsThanksTests
         Assert.Equal("-500", Scalar("select actualcost from lib_acqrectransac where acqtransacid = (select max(acqtransacid) from lib_acqrectransac where unitid = 1)"))
         form.Close()
     End Sub
+
+    <Fact>
+    Public Sub A04_RecordsReadByTheirIdsLeaveOutOneAlreadyBought()
+        Dim ids As New List(Of String)
+        For Each status In {1, 2}
+            db.Execute("insert into lib_acqrecord (acqreccode, acqrecstatusid, acqrectypeid, title, budgetid, unitid, completeflag, coverprice, netprice, quantity, langcode, createdate, createtime, createofficer, locationid, prioid, processid) values (:code, :status, 1, 'สองสถานะ', 1, 1, '1', 100, 100, 1, 'tha', '25691201', '0900', '1', 1, 3, 1)",
+                       New SQLParam(":code", "R-ST" & status), New SQLParam(":status", status.ToString))
+            ids.Add(Scalar("select max(acqrecid) from lib_acqrecord"))
+        Next
+        ' The bought record comes second, where the status filter used to reach only the first id.
+        Dim dt = New Global.Acquisition.ACQ_RECORD().Getinfomation(ids(0) & "," & ids(1))
+        Assert.Equal({ids(0)}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("acqrecid").ToString).ToArray)
+    End Sub
+
 End Class
