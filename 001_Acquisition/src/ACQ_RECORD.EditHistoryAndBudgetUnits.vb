@@ -124,7 +124,7 @@ Partial Public Class ACQ_RECORD
             DTData = QueryRows(exc, SQL, DateFrom, DateTo)
             strResult = "Success"
         Catch ex As Exception
-            _GETError = exc.GetError
+            _GETError = ex.Message
         End Try
         Return DTData
     End Function
@@ -604,7 +604,7 @@ Partial Public Class ACQ_RECORD
                             :unitstatus,
                             :budgetid,
                             '0'
-                        )"
+                        ) RETURNING unitid INTO :unitid"
                 oc.CommandText = strSql
                 oc.Parameters.Clear()
                 ' This command does not come from BindCommand, so BindByName stays False and
@@ -615,15 +615,19 @@ Partial Public Class ACQ_RECORD
                 oc.Parameters.Add("parentunit", PARENTUNIT)
                 oc.Parameters.Add("unitstatus", UNITSTATUS)
                 oc.Parameters.Add("budgetid", BUDGETID)
+                Dim pUnitId As New Oracle.ManagedDataAccess.Client.OracleParameter("unitid", Oracle.ManagedDataAccess.Client.OracleDbType.Decimal)
+                pUnitId.Direction = ParameterDirection.Output
+                oc.Parameters.Add(pUnitId)
                 oc.ExecuteNonQuery()
+                Dim newUnitId As String = pUnitId.Value.ToString()
 
-                ' The new UNITID is read back as the largest UNITID in this budget. It is read
+                ' The new UNITID is read back by the id the insert returned. It is read
                 ' inside the same uncommitted transaction, so the row just inserted is visible to
                 ' it.
-                strSql = "select max(UNITID) as UNITID from lib_acqrecunit where budgetid = :budgetid"
+                strSql = "select UNITID from lib_acqrecunit where unitid = :unitid"
                 oc.CommandText = strSql
                 oc.Parameters.Clear()
-                oc.Parameters.Add("budgetid", BUDGETID)
+                oc.Parameters.Add("unitid", newUnitId)
                 dr = oc.ExecuteReader
                 If (dr.HasRows) Then
                     dr.Read()
