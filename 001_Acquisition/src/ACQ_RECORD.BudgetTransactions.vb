@@ -18,7 +18,7 @@ Partial Public Class ACQ_RECORD
                     FROM
                         lib_acqrecunit
                     WHERE
-                        unitid in ({0})", UNITID)
+                        unitid in ({0})", IdList(UNITID))
             Result = objDB.GetResult(StrSQL)
         Catch ex As Exception
             _GETError = objDB.GetError
@@ -190,9 +190,9 @@ Partial Public Class ACQ_RECORD
         Dim strSql As String = ""
 
         Dim TransecLast As DataTable = GetUnitReceiveAmount(UNITID)
-        Dim TransecLastRow As DataRow = TransecLast(0)
+        Dim TransecLastRow As DataRow = If(TransecLast.Rows.Count > 0, TransecLast.Rows(0), Nothing)
 
-        If TransecLastRow("AVAILABLEAMOUNT").ToString() = MoneyHash("AVAILABLEAMOUNT").ToString().Replace(",", "") And TransecLastRow("ACTUALBALANCE").ToString() = MoneyHashRece("ACTUALBALANCE").ToString().Replace(",", "") Then
+        If TransecLastRow IsNot Nothing AndAlso TransecLastRow("AVAILABLEAMOUNT").ToString() = MoneyHash("AVAILABLEAMOUNT").ToString().Replace(",", "") AndAlso TransecLastRow("ACTUALBALANCE").ToString() = MoneyHash("ACTUALBALANCE").ToString().Replace(",", "") Then
             Exit Function
         End If
         TransecLastRow = Nothing
@@ -506,7 +506,7 @@ Partial Public Class ACQ_RECORD
                             AND rec.acqrecid IN (
                                 {0}
                             )
-                            order by acqreccode ASC ", ACQRECIDs)
+                            order by acqreccode ASC ", IdList(ACQRECIDs))
             Data = objDB.GetRows(StrSQL)
             Result = "Success"
         Catch ex As Exception
@@ -655,5 +655,14 @@ Partial Public Class ACQ_RECORD
                         editid = {0}", editid)
 
         Return StrSQL
+    End Function
+    Private Function IdList(ByVal ids As String) As String
+        Dim parts() As String = ids.Split(","c)
+        For i As Integer = 0 To parts.Length - 1
+            Dim n As Long
+            If Not Long.TryParse(parts(i).Trim(), n) Then Throw New ArgumentException("ids")
+            parts(i) = n.ToString(System.Globalization.CultureInfo.InvariantCulture)
+        Next
+        Return String.Join(",", parts)
     End Function
 End Class
