@@ -511,7 +511,7 @@ Partial Public Class ACQ_RECORD
         Dim db As New DbExecute
         Dim dt As New DataTable
         Try
-            SQL = "SELECT
+            SQL = "SELECT DISTINCT
                             ru.unitid,
                             ru.unitcode,
                             ru.unitname
@@ -715,6 +715,7 @@ Partial Public Class ACQ_RECORD
                             ' The message starts with the code "06.<formId>.102.1", followed by
                             ' the Oracle error text on a new line.
                             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 102, 1) & vbNewLine & exin.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                            Return Nothing
                         End Try
                         count += 1
                     Next
