@@ -206,7 +206,7 @@ Partial Public Class ACQ_RECORD
     ''' <summary>
     ''' Maps MARC leader position 06 (type of record) and 07 (bibliographic level) to a material
     ''' type. The tests run in order and anything unmatched stays Book. Examples: "a","s" gives
-    ''' Magazine, "a","m" gives ManuScript, and "a","" gives Book.
+    ''' Magazine, "a","m" gives Book, and "a","" gives Book.
     ''' </summary>
     Public Function getMatType(ByVal leader06 As String, ByVal leader07 As String) As BelsaVik.MatType
         Dim result As MatType = MatType.Book
@@ -225,7 +225,7 @@ Partial Public Class ACQ_RECORD
         ElseIf Regex.IsMatch(leader06, "[t]", RegexOptions.IgnoreCase) Then
             result = MatType.ManuScript
         ElseIf Regex.IsMatch(leader06, "[a]", RegexOptions.IgnoreCase) AndAlso Regex.IsMatch(leader07, "[acdm]", RegexOptions.IgnoreCase) Then
-            result = MatType.ManuScript
+            result = MatType.Book
         ElseIf Regex.IsMatch(leader06, "[a]", RegexOptions.IgnoreCase) AndAlso Regex.IsMatch(leader07, "[bis]", RegexOptions.IgnoreCase) Then
             result = MatType.Magazine
         End If
@@ -255,7 +255,13 @@ Partial Public Class ACQ_RECORD
             End If
 
             Dim client As New IndexApp.ServiceSoapClient(binding, epAddress)
-            client.SpecificUpdate(bibid)
+            Try
+                client.SpecificUpdate(bibid)
+                client.Close()
+            Catch
+                client.Abort()
+                Throw
+            End Try
         End If
 
         Return True
@@ -298,7 +304,7 @@ Partial Public Class ACQ_RECORD
             ' The procedure runs first and the index is refreshed last, so the index update sees
             ' the record already gone.
             objdb.executeProcedure("del_bib", New BelsaVik.Database.SQLParam(":BibID", BIBID))
-            saveBibHistory(BIBID, 3)
+            objdb.Execute(saveBibHistory(BIBID, 3))
             Dim res As Boolean = saveIndex(BIBID)
             Return res
 
@@ -379,9 +385,10 @@ Partial Public Class ACQ_RECORD
         Dim sqlText As String = ""
 
         Dim objDBExec As New DbExecute
+        Dim ok As Boolean = False
         Try
-            ' Returns True when OpenConn fails and also after a rollback; a failed insert is
-            ' reported only through the message box, so callers cannot tell it from success.
+            ' Returns False when OpenConn fails and also after a rollback; a failed insert is
+            ' also reported through the message box.
             If objDBExec.OpenConn(Nothing) Then
                 Dim cm As Oracle.ManagedDataAccess.Client.OracleCommand = objDBExec.Conn.CreateCommand
                 Dim t As Oracle.ManagedDataAccess.Client.OracleTransaction = objDBExec.Conn.BeginTransaction
@@ -405,6 +412,7 @@ Partial Public Class ACQ_RECORD
                     cm.Parameters.Add("BibID", BIBID)
                     cm.ExecuteNonQuery()
                     t.Commit()
+                    ok = True
                 Catch ex As Exception
                     t.Rollback()
                     ' The message code here is "06.formId.102.1", followed by the exception text.
@@ -415,7 +423,7 @@ Partial Public Class ACQ_RECORD
                 End Try
             End If
 
-            Return True
+            Return ok
         Catch ex As Exception
             _GETError = objDBExec.GetError
             Return False
