@@ -80,9 +80,9 @@ Partial Public Class ACQ_RECORD
                 StrSQL += String.Format(" replace(lower(author), ' ', '') LIKE '%{0}%' ", _Author)
             End If
             If (Keys = 3) Then
-                ' The ISBN keyword only has its quotes doubled. It is compared with the stored
-                ' value after that value has its spaces removed and is lowercased.
-                _ISN = Replace(keyword, "'", "''")
+                ' The ISBN keyword has its spaces removed, is lowercased and has its quotes doubled.
+                ' It is compared with the stored value after that value has its spaces removed and is lowercased.
+                _ISN = LCase(Replace(Replace(keyword, " ", ""), "'", "''"))
                 If (cks) Then
                     StrSQL += " and "
                 Else
@@ -145,7 +145,7 @@ Partial Public Class ACQ_RECORD
                 StrSQL += String.Format(" replace(lower(sgauthor), ' ', '') LIKE '%{0}%' ", _Author)
             End If
             If (Keys = 3) Then
-                _ISN = Replace(keyword, "'", "''")
+                _ISN = LCase(Replace(Replace(keyword, " ", ""), "'", "''"))
                 If (cks) Then
                     StrSQL += " and "
                 Else
