@@ -56,7 +56,7 @@ Partial Public Class ACQ_RECORD
                             binf.bibid
                         FROM
                             lib_bibinfo  binf 
-                            INNER JOIN lib_bibinfo   binf ON bisn.bibid = binf.bibid
+                            --INNER JOIN lib_bibinfo   binf ON bisn.bibid = binf.bibid
                         WHERE binf.BIBSTATUSID <> 0 AND "
             Else
                 StrSQL = "SELECT
@@ -97,7 +97,7 @@ Partial Public Class ACQ_RECORD
             End If
 
             If ISN.Length <> 0 Then
-                _ISN = ISN.Replace("'", "''")
+                _ISN = ISN.Replace("'", "''").Replace(" ", "").ToLower()
                 If bSWAndOperator = True Then
                     StrSQL &= " and "
                 Else
@@ -114,7 +114,7 @@ Partial Public Class ACQ_RECORD
                 End If
             End If
         Catch ex As Exception
-
+            Throw
         Finally
             Me._GETError = dbexe.GetError
         End Try
@@ -186,7 +186,7 @@ Partial Public Class ACQ_RECORD
             End If
             Return ls
         Catch ex As Exception
-            Return ls
+            Throw
         End Try
     End Function
     Shared Function convert10to13(ByRef s As String) As String
@@ -428,7 +428,7 @@ Partial Public Class ACQ_RECORD
             dt = dbexe.GetRows(StrSQL)
 
         Catch ex As Exception
-
+            Throw
         Finally
             Me._GETError = dbexe.GetError
         End Try

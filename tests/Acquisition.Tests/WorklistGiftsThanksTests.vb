@@ -229,4 +229,9 @@ Public Class WorklistGiftsThanksTests
         Assert.Equal({ids(0)}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("acqrecid").ToString).ToArray)
     End Sub
 
+    <Fact>
+    Public Sub A04_CatalogueRecordFoundAsADuplicateByItsAuthorAlone()
+        Dim found = New Global.Acquisition.ACQ_RECORD().Duplicatecheck("", "วิมล พงศ์พิพัฒน์", "")
+        Assert.Contains("b00000100", found.Cast(Of String))
+    End Sub
 End Class
