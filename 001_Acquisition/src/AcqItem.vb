@@ -16,8 +16,8 @@ Public Class AcqMgnItem
     ''' </summary>
     Public Function addItem(ByVal acqitemid As String, ByRef bibid As String, ByRef itemid As String, ByRef errors As String, ByRef Comm As OracleCommand, ByRef isNewBib As Boolean, ByVal _005Date As String, ByVal _008Date As String, ByVal _thDate As String, ByVal _thTime As String, ByVal _langcode As String, ByVal _note As String) As Boolean
         addItem = True
-        ' Reflects only whether the caller passed an empty bibid, so it stays True even when the
-        ' lookup below finds an existing record.
+        ' True when the caller passed an empty bibid; set back to False when the lookup below
+        ' finds an existing record.
         isNewBib = (bibid = "")
         errors = ""
         itemid = ""
@@ -67,6 +67,7 @@ Public Class AcqMgnItem
             If res.HasRows Then
                 res.Read()
                 bibid = res("bibid").ToString
+                isNewBib = (bibid = "")
             End If
             res.Close()
             Comm.Parameters.Clear()
