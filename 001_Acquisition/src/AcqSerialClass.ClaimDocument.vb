@@ -135,6 +135,7 @@ Partial Public Class AcqSerialClass
 
             If holdingid <> "" Then Return holdingid Else Return ""
         Catch ex As Exception
+            Throw
 
         End Try
     End Function
@@ -151,6 +152,7 @@ Partial Public Class AcqSerialClass
 
             If acqbibid <> "" Then Return acqbibid Else Return ""
         Catch ex As Exception
+            Throw
 
         End Try
     End Function
@@ -167,6 +169,7 @@ Partial Public Class AcqSerialClass
 
             If acqitemid <> "" Then Return acqitemid Else Return ""
         Catch ex As Exception
+            Throw
 
         End Try
     End Function
