@@ -100,7 +100,7 @@ Partial Public Class AcqSerialClass
             strSQL &= " bib.publisherid,"
             strSQL &= " i.price,i.netprice,i.discount,"
             strSQL &= " i.upid,"
-            strSQL &= " nvl(v.vdnameth, v.vdnameeng),"
+            strSQL &= " nvl(v.vdnameeng,v.vdnameth),"
             strSQL &= " nvl(p.pcsdetaileng,p.pcsdetailthai),"
             strSQL &= " nvl(pt.fnameeng,pt.fnamethai) || ' ' || nvl(pt.lnameeng,pt.lnamethai)"
             strSQL &= ",bib.repeatflag,bib.repeatnote,i.unit"
