@@ -63,7 +63,7 @@ Partial Public Class AcqSerialClass
             If LocalSettings.Default.SysCulture.ToString = "en" Then
 
                 strSQL = "select bib.acqbibid,"
-                strSQL &= " count(i.acqitemid) as quantity,"
+                strSQL &= " count(distinct i.acqitemid) as quantity,"
                 strSQL &= " i.locationid,"
                 strSQL &= " bib.title,"
                 strSQL &= " bib.author ,"
@@ -103,7 +103,7 @@ Partial Public Class AcqSerialClass
                 strSQL &= " lib_ptmember pt,lib_ptuser u"
                 strSQL &= ",lib_acqprio pr"
                 strSQL &= ",lib_srlfreq f,lib_acqsrlregister r,lib_acqsrlsubscription s"
-                strSQL &= ",lib_srlcheckin c,lib_srlmarcholding m"
+                strSQL &= ",lib_srlmarcholding m"
                 strSQL &= "  where(bib.publisherid = v.vdid)"
                 strSQL &= " and i.processid       = p.pcsid"
                 strSQL &= " and bib.patronid      = pt.memberid and u.memberid=pt.memberid"
@@ -141,7 +141,7 @@ Partial Public Class AcqSerialClass
                 strSQL &= " and s.regid=r.regid"
                 ' Oracle substr is 1-based, so this reads MARC leader position 05, the record
                 ' status. Holdings whose record status is 'd' (deleted) are left out.
-                strSQL &= " and c.holdingid = m.holdingid and (m.bibid = bib.bibid and substr(m.leader,6,1)<>'d')"
+                strSQL &= " and (m.bibid = bib.bibid and substr(m.leader,6,1)<>'d')"
                 ' Oracle requires every non-aggregate select expression here, spelled exactly as
                 ' selected. Edit the select and group by lists of both culture branches together.
                 strSQL &= " group by bib.acqbibid,"
@@ -168,7 +168,7 @@ Partial Public Class AcqSerialClass
             Else
 
                 strSQL = "select bib.acqbibid,"
-                strSQL &= " count(i.acqitemid) as quantity,"
+                strSQL &= " count(distinct i.acqitemid) as quantity,"
                 strSQL &= " i.locationid,"
                 strSQL &= " bib.title,"
                 strSQL &= " bib.author ,"
@@ -207,7 +207,7 @@ Partial Public Class AcqSerialClass
                 strSQL &= " lib_ptmember pt,lib_ptuser u"
                 strSQL &= ",lib_acqprio pr"
                 strSQL &= ",lib_srlfreq f,lib_acqsrlregister r,lib_acqsrlsubscription s"
-                strSQL &= ",lib_srlcheckin c,lib_srlmarcholding m"
+                strSQL &= ",lib_srlmarcholding m"
                 strSQL &= "  where(bib.publisherid = v.vdid)"
                 strSQL &= " and i.processid       = p.pcsid"
                 strSQL &= " and bib.patronid      = pt.memberid and u.memberid=pt.memberid"
@@ -237,7 +237,7 @@ Partial Public Class AcqSerialClass
                 strSQL &= " and bib.mattypeid=" & MattypeID
                 strSQL &= " and f.freqid=r.freqid and r.acqbibid=bib.acqbibid"
                 strSQL &= " and s.regid=r.regid"
-                strSQL &= " and c.holdingid = m.holdingid and (m.bibid = bib.bibid and substr(m.leader,6,1)<>'d')"
+                strSQL &= " and (m.bibid = bib.bibid and substr(m.leader,6,1)<>'d')"
                 strSQL &= " group by bib.acqbibid,"
                 strSQL &= " i.locationid,"
                 strSQL &= " bib.title,"

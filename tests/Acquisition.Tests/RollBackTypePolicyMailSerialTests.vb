@@ -208,6 +208,21 @@ Public Class RollBackTypePolicyMailSerialTests
     End Sub
 
     <Fact>
+    Public Sub A27_ASubscriptionCountsTheJournalsCopiesNotItsCheckedInIssues()
+        db.Execute("insert into lib_acqsrlsubscription (scrpid, regid, memberno, invoiceno, dateentered, officerid, memberflag, vdid, enddate, locationid, isfirstregis) values (991, 900, 'M2570-991', 'INV2570-991', '25700101', 1, 1, 2, '25701231', 1, 1)")
+        Try
+            Dim form = Open("srlCancel")
+            Dim grid = Field(Of DataGridView)(Inner(Of TabControl)(form).TabPages(0).Controls(0), "dgvList")
+            Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("memberno").Value) = "M2570-991")
+            ' The journal's holding has issues checked in; none of them is a copy.
+            Assert.Equal(Scalar("select count(*) from lib_acqitem where acqbibid = 900"), DirectCast(row.DataBoundItem, DataRowView)("quantity").ToString)
+            form.Close()
+        Finally
+            db.Execute("delete from lib_acqsrlsubscription where scrpid = 991")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub A28_OverdueIssuesOfTheSubscribedJournalClaimedFromItsVendor()
         Dim form = Open("srlClaim")
         Dim page = Inner(Of Global.Acquisition.UcClaim)(form)
