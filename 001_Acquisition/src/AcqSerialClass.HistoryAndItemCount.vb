@@ -27,7 +27,7 @@ Partial Public Class AcqSerialClass
             strSQL &= " and s.regid = " & regid
             strSQL &= " and g.regid = r.regid"
             strSQL &= " and g.acqbibid = b.acqbibid"
-            strSQL &= " and b.acqbibid=i.acqbibid"
+            strSQL &= " and b.acqbibid=i.acqbibid and i.acqitemid=g.acqitemid"
 
             dt = DbExecute.GetRows(strSQL)
             If DbExecute.GetError = "" Then
@@ -120,7 +120,7 @@ Partial Public Class AcqSerialClass
                         Case 0
                             strSQL &= " and lower(bib.title) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                         Case 1
-                            strSQL &= " and bib.isbn like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
+                            strSQL &= " and lower(bib.isbn) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                         Case 2
                             strSQL &= " and lower(nvl(v.vdnameth,v.vdnameeng)) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                     End Select
@@ -215,7 +215,7 @@ Partial Public Class AcqSerialClass
                         Case 0
                             strSQL &= " and lower(bib.title) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                         Case 1
-                            strSQL &= " and bib.isbn like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
+                            strSQL &= " and lower(bib.isbn) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                         Case 2
                             strSQL &= " and lower(nvl(v.vdnameth,v.vdnameeng)) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                     End Select
@@ -291,7 +291,7 @@ Partial Public Class AcqSerialClass
             End If
 
         Catch ex As Exception
-            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, "QueryAcqItemCount", 1) & DbExecute.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, "QueryAcqItemCount", 1) & DbExecute.GetError & " " & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
         Return Nothing
