@@ -117,7 +117,7 @@ Partial Public Class AcqSerialClass
         If _ISBN.Length <> 0 Then
             strSQL &= " and nvl(i.isbnissn, ' ')=nvl('" & _ISBN.Replace("'", "''") & "', ' ') "
         End If
-        strSQL &= " and (b.bibstatusid <> 0 or b.bibstatusid <> 2)"
+        strSQL &= " and (b.bibstatusid <> 0 and b.bibstatusid <> 2)"
         strSQL &= " and b.bibid=i.bibid"
         '1546/44
         strSQL &= " and b.mattypeid=2"
@@ -157,10 +157,14 @@ Partial Public Class AcqSerialClass
                 '1546/44
                 strSQL = strSQL & " and a.mattypeid=2"
                 strSQL = strSQL & " group by i.acqbibid,b.acqtypedesc,p.pcsdetailthai"
-                repeatDT = DbExec.GetRows(strSQL)
+                Dim ordDT As DataTable = DbExec.GetRows(strSQL)
+                If DbExec.GetError <> "" Then
+                    Throw New Exception(DbExec.GetError)
+                End If
+                repeatDT = ordDT
             End If
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
