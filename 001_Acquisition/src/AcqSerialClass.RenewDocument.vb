@@ -249,17 +249,17 @@ Partial Public Class AcqSerialClass
                         dt.Rows(i)("paydate") = objClass.ConvertLongDate(dt.Rows(i)("paydate").ToString)
                         ' The Thai-words amount is taken from the raw fee before any formatting,
                         ' so it is not affected by the "#,##0.00" format used for [FEE].
-                        tothaitext = objClass.thaibaht(dt.Rows(i)("fee").ToString)
+                        tothaitext = If(IsDBNull(dt.Rows(i)("fee")), "", objClass.thaibaht(dt.Rows(i)("fee").ToString))
                         dt.Rows(i)("body") = Replace(dt.Rows(i)("body").ToString, "[LOCATIONNAME]", fromlocationname)
 
                         dt.Rows(i)("body") = Replace(dt.Rows(i)("body").ToString, "[TITLE]", dt.Rows(i)("title").ToString)
                         ' The [ISSN] placeholder is filled from the isbn column.
                         dt.Rows(i)("body") = Replace(dt.Rows(i)("body").ToString, "[ISSN]", dt.Rows(i)("isbn").ToString)
                         dt.Rows(i)("body") = Replace(dt.Rows(i)("body").ToString, "[STARTYEAR]", dt.Rows(i)("startyear").ToString)
-                        ' CDbl throws when fee is null, because DBNull.ToString gives an empty
-                        ' string. The result is formatted with grouping and two decimals, so 12500
+                        ' A null fee fills [FEE] with an empty string. Otherwise the result is
+                        ' formatted with grouping and two decimals, so 12500
                         ' becomes "12,500.00".
-                        dt.Rows(i)("body") = Replace(dt.Rows(i)("body").ToString, "[FEE]", CDbl(dt.Rows(i)("fee").ToString).ToString("#,##0.00"))
+                        dt.Rows(i)("body") = Replace(dt.Rows(i)("body").ToString, "[FEE]", If(IsDBNull(dt.Rows(i)("fee")), "", CDbl(dt.Rows(i)("fee").ToString).ToString("#,##0.00")))
                         dt.Rows(i)("body") = Replace(dt.Rows(i)("body").ToString, "[THAIBAHT]", tothaitext)
                         dt.Rows(i)("body") = Replace(dt.Rows(i)("body").ToString, "[STARTISSUE]", dt.Rows(i)("startissue").ToString)
                         ' Oracle returns upper-case column names, and DataRow name lookup falls
