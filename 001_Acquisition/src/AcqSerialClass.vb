@@ -123,8 +123,8 @@ Partial Public Class AcqSerialClass
 
     ''' <summary>
     ''' Returns the holding ID of a non-deleted serial holding for the bib record at the configured
-    ''' location. Returns "" when none is found or when the query throws, so those two cases look
-    ''' the same to the caller.
+    ''' location. Returns "" when none is found. An exception from the query is passed on to the
+    ''' caller.
     ''' </summary>
     Public Function get_HoldingID(ByVal bibid As String) As String
         Dim rtnStr As String = ""
@@ -141,7 +141,7 @@ Partial Public Class AcqSerialClass
                                                             New SQLParam(":locationid", LibConfig.LocationID, OracleDbType.Varchar2, 100)})
 
         Catch ex As Exception
-            rtnStr = ""
+            Throw
         End Try
         Return rtnStr
     End Function
@@ -156,8 +156,7 @@ Partial Public Class AcqSerialClass
     Public Function QueryClaim(Optional vdid As String = "9999") As DataTable
         Dim vDataTable As New DataTable
         Dim DbExecute As New Database.DbExecute
-        ' The server date is fetched on every call. QueryClaimItem instead uses the value captured
-        ' when this instance was created.
+        ' The server date is fetched on every call. QueryClaimItem does the same.
         Dim Serverdate As String = Dates.DateTime.GetServerDateTime("yyyyMMdd", True)
         Dim SQLParams As New List(Of SQLParam)
         Try
@@ -287,6 +286,7 @@ Partial Public Class AcqSerialClass
         Dim vDataTable As New DataTable
         Dim DbExecute As New DbExecute
         Dim SQLParams As New List(Of SQLParam)
+        Dim Serverdate As String = Dates.DateTime.GetServerDateTime("yyyyMMdd", True)
 
         ' Both branches build the same statement, so any edit must be mirrored.
         If LocalSettings.Default.SysCulture.ToString = "en" Then
@@ -306,8 +306,7 @@ Partial Public Class AcqSerialClass
             End If
 
             strSQL &= " and a.expectdate         <:expectdate1"
-            ' Serverdate is the instance field read at construction. An instance kept open past
-            ' midnight keeps comparing against the earlier day.
+            ' Serverdate is the local value read from the server on this call.
             SQLParams.Add(New SQLParam(":expectdate1", Serverdate, OracleDbType.Varchar2, 100))
             strSQL &= " and b.locationid         = :locationid1"
             SQLParams.Add(New SQLParam(":locationid1", LibConfig.LocationID, OracleDbType.Varchar2, 100))
