@@ -121,24 +121,24 @@ Public Class AcqSuggestionClass
 
     Public Function CheckRepeat(title As String, author As String, isbn As String, year As String, edition As String, Optional sgid As String = "") As String
         _TITLE = Replace(title, ".", "")
-        _TITLE = _TITLE.Replace("'", "''")
-        _TITLE = _TITLE.Replace(",", "','")
+        ' Quotes a caller already doubled (ReTextToInsert) are undone first, so each is doubled once.
+        _TITLE = _TITLE.Replace("''", "'").Replace("'", "''")
         _AUTHOR = author.Replace("'", "''")
         _AUTHOR = _AUTHOR.Replace(",", "','")
         If author = "" Then
             _AUTHOR = ""
         Else
-            _AUTHOR = Replace(author, ".", "")
+            _AUTHOR = Replace(author, ".", "").Replace("''", "'")
         End If
         _ISBN = isbn.Replace("-", "").Replace("'", "''")
         _YEAR = year.Replace("'", "''")
-        _EDITION = edition.Replace("'", "''")
+        _EDITION = edition.Replace("''", "'").Replace("'", "''")
         Dim dt As New DataTable
         Dim dtBib As New DataTable
         Dim db As New DbExecute
         Dim DV As String = title & " / " & author
         DV = DV & vbCrLf & "-------------------------------------------------------"
-        strSQL = "select sgid from lib_acqsuggestion where nvl(sgtitle, ' ')=nvl('" & _TITLE.Replace("'", "''") & "', ' ') "
+        strSQL = "select sgid from lib_acqsuggestion where nvl(sgtitle, ' ')=nvl('" & _TITLE & "', ' ') "
         If _AUTHOR.Length <> 0 Then
             strSQL &= " and nvl(sgauthor, ' ')=nvl('" & _AUTHOR.Replace("'", "''") & "', ' ') "
         End If
@@ -163,7 +163,7 @@ Public Class AcqSuggestionClass
             dt = db.GetRows(strSQL, sgidParams)
         End If
         ' ------------- สำหรับ ข้อมูลในระเบียบรรณานุกรม -----------
-        strSQL = "select acqbibid from lib_acqbib a, lib_bibinfo b where nvl(a.title, ' ')=nvl('" & _TITLE.Replace("'", "''") & "', ' ') "
+        strSQL = "select acqbibid from lib_acqbib a, lib_bibinfo b where nvl(a.title, ' ')=nvl('" & _TITLE & "', ' ') "
         If _AUTHOR.Length <> 0 Then
             strSQL &= " and nvl(a.author, ' ')=nvl('" & _AUTHOR.Replace("'", "''") & "', ' ') "
         End If
@@ -179,17 +179,17 @@ Public Class AcqSuggestionClass
         strSQL &= " and a.bibid = b.bibid and b.bibstatusid <> '0'"
         dtBib = db.GetRows(strSQL)
         ACQBIBID = db.GetResult(strSQL)
-        If (dt Is Nothing OrElse dt.Rows.Count = 0) AndAlso (dt Is Nothing OrElse dtBib.Rows.Count = 0) Then
+        If (dt Is Nothing OrElse dt.Rows.Count = 0) AndAlso (dtBib Is Nothing OrElse dtBib.Rows.Count = 0) Then
             isRepeatSG = False
             RepeatNote = "ไม่ซ้ำ"
             DV = DV & vbCrLf & "ไม่ซ้ำ จากฐานข้อมูลงานจัดซื้อจัดหา"
             DV = DV & SearchFromBIB()
             RepeatNote = RepeatNoteBib
         Else
-            If dt.Rows.Count <> 0 Then
+            If dt IsNot Nothing AndAlso dt.Rows.Count <> 0 Then
                 SearchStatusCopy(dt.Rows(0).Item("SGID").ToString, "SG")
             End If
-            If dtBib.Rows.Count <> 0 Then
+            If dtBib IsNot Nothing AndAlso dtBib.Rows.Count <> 0 Then
                 SearchStatusCopy(dtBib.Rows(0).Item("ACQBIBID").ToString, "ORD")
             End If
             Dim RepeatCopy As Integer = 0
@@ -235,8 +235,8 @@ Public Class AcqSuggestionClass
 
     Public Function CheckRepeatSerial(title As String, issn As String, Optional sgid As String = "") As String
         _TITLE = Replace(title, ".", "")
-        _TITLE = _TITLE.Replace("'", "''")
-        _TITLE = _TITLE.Replace(",", "','")
+        ' Quotes a caller already doubled (ReTextToInsert) are undone first, so each is doubled once.
+        _TITLE = _TITLE.Replace("''", "'").Replace("'", "''")
         _ISBN = issn.Replace("'", "''")
         _ISBN = _ISBN.Replace("-", "")
         Dim dt As New DataTable
@@ -244,41 +244,40 @@ Public Class AcqSuggestionClass
         Dim db As New DbExecute
         Dim DV As String = title
         DV = DV & vbCrLf & "-------------------------------------------------------"
-        strSQL = "select sgid from lib_acqsuggestion where nvl(sgtitle, ' ')=nvl('" & _TITLE.Replace("'", "''") & "', ' ') "
+        strSQL = "select sgid from lib_acqsuggestion where nvl(sgtitle, ' ')=nvl('" & _TITLE & "', ' ') "
         If _ISBN.Length <> 0 Then
             strSQL &= " and nvl(sgisbn, ' ')=nvl('" & _ISBN & "', ' ') "
-        End If
-        dt = db.GetRows(strSQL)
-
-        ' ------------- สำหรับ ข้อมูลในระเบียบรรณานุกรม -----------
-        strSQL = "select acqbibid from lib_acqbib where nvl(title, ' ')=nvl('" & _TITLE.Replace("'", "''") & "', ' ') "
-        If _ISBN.Length <> 0 Then
-            strSQL &= " and nvl(isbn, ' ')=nvl('" & _ISBN & "', ' ') "
         End If
         Dim sgidParams() As SQLParam = Nothing
         If sgid <> "" Then
             Dim inList As String = ""
             sgidParams = IdListParams(sgid, ":sgid", inList)
-            strSQL &= " and acqbibid not in (" & inList & ")"
+            strSQL &= " and sgid not in (" & inList & ")"
         End If
         If sgidParams Is Nothing Then
-            dtBib = db.GetRows(strSQL)
-            ACQBIBID = db.GetResult(strSQL)
+            dt = db.GetRows(strSQL)
         Else
-            dtBib = db.GetRows(strSQL, sgidParams)
-            ACQBIBID = db.GetResult(strSQL, sgidParams)
+            dt = db.GetRows(strSQL, sgidParams)
         End If
-        If (dt Is Nothing OrElse dt.Rows.Count = 0) AndAlso (dt Is Nothing OrElse dtBib.Rows.Count = 0) Then
+
+        ' ------------- สำหรับ ข้อมูลในระเบียบรรณานุกรม -----------
+        strSQL = "select acqbibid from lib_acqbib where nvl(title, ' ')=nvl('" & _TITLE & "', ' ') "
+        If _ISBN.Length <> 0 Then
+            strSQL &= " and nvl(isbn, ' ')=nvl('" & _ISBN & "', ' ') "
+        End If
+        dtBib = db.GetRows(strSQL)
+        ACQBIBID = db.GetResult(strSQL)
+        If (dt Is Nothing OrElse dt.Rows.Count = 0) AndAlso (dtBib Is Nothing OrElse dtBib.Rows.Count = 0) Then
             isRepeatSG = False
             RepeatNote = "ไม่ซ้ำ"
             DV = DV & vbCrLf & "ไม่ซ้ำ จากฐานข้อมูลงานจัดซื้อจัดหา"
             DV = DV & SearchFromBIBSerial()
             RepeatNote = RepeatNoteBib
         Else
-            If dt.Rows.Count <> 0 Then
+            If dt IsNot Nothing AndAlso dt.Rows.Count <> 0 Then
                 SearchStatusCopy(dt.Rows(0).Item("SGID").ToString, "SG")
             End If
-            If dtBib.Rows.Count <> 0 Then
+            If dtBib IsNot Nothing AndAlso dtBib.Rows.Count <> 0 Then
                 SearchStatusCopy(dtBib.Rows(0).Item("ACQBIBID").ToString, "ORD")
             End If
             Dim RepeatCopy As Integer = 0
@@ -294,7 +293,7 @@ Public Class AcqSuggestionClass
                 Next
             End With
             isRepeatSG = True
-            DV = DV & SearchFromBIB()
+            DV = DV & SearchFromBIBSerial()
             If isRepeatBIB = True Then
                 RepeatNote = " ซ้ำ จากฐานข้อมูลงานจัดซื้อจัดหา จำนวน " & RepeatCopy & " เล่ม(Copy) / " & RepeatNoteBib
             Else
@@ -336,7 +335,7 @@ Public Class AcqSuggestionClass
             BIBID = db.GetResult(strSQL, isbnParams)
             dtBib = db.GetRows(strSQL, isbnParams)
             If dtBib Is Nothing OrElse dtBib.Rows.Count = 0 Then
-                strSQL = "select b.bibid from lib_bibinfo b,lib_bibisbn i"
+                strSQL = "select b.bibid from lib_bibinfo b"
                 strSQL &= " where replace(nvl(b.title, ' '),'.','') = nvl('" & _TITLE & "', ' ') "
                 If _AUTHOR.Length <> 0 Then
                     strSQL &= " and nvl(b.author, ' ')=nvl('" & _AUTHOR.Replace("'", "''") & "', ' ') "
@@ -348,7 +347,6 @@ Public Class AcqSuggestionClass
                     strSQL &= " and nvl(b.edition, ' ')=nvl('" & _EDITION & "', ' ') "
                 End If
                 strSQL &= " and  b.bibstatusid not in('0','2')"
-                strSQL &= " and b.bibid=i.bibid"
                 BIBID = db.GetResult(strSQL)
                 dtBib = db.GetRows(strSQL)
                 If dtBib Is Nothing OrElse dtBib.Rows.Count = 0 Then
@@ -366,7 +364,7 @@ Public Class AcqSuggestionClass
                 DV = DV & vbCrLf & " ซ้ำ จากระเบียนบรรณานุกรม"
             End If
         Else
-            strSQL = "select b.bibid from lib_bibinfo b,lib_bibisbn i"
+            strSQL = "select b.bibid from lib_bibinfo b"
             strSQL &= " where replace(nvl(b.title, ' '),'.','') = nvl('" & _TITLE & "', ' ') "
             If _AUTHOR.Length <> 0 Then
                 strSQL &= " and nvl(b.author, ' ')=nvl('" & _AUTHOR.Replace("'", "''") & "', ' ') "
@@ -378,7 +376,6 @@ Public Class AcqSuggestionClass
                 strSQL &= " and nvl(b.edition, ' ')=nvl('" & _EDITION & "', ' ') "
             End If
             strSQL &= " and  b.bibstatusid not in('0','2')"
-            strSQL &= " and b.bibid=i.bibid"
             BIBID = db.GetResult(strSQL)
             dtBib = db.GetRows(strSQL)
             If dtBib Is Nothing OrElse dtBib.Rows.Count = 0 Then
@@ -408,10 +405,9 @@ Public Class AcqSuggestionClass
             BIBID = db.GetResult(strSQL, isbnParams)
             dtBib = db.GetRows(strSQL, isbnParams)
             If dtBib Is Nothing OrElse dtBib.Rows.Count = 0 Then
-                strSQL = "select b.bibid from lib_bibinfo b,lib_bibisbn i"
+                strSQL = "select b.bibid from lib_bibinfo b"
                 strSQL &= " where replace(nvl(b.title, ' '),'.','') = nvl('" & _TITLE & "', ' ') "
                 strSQL &= " and  b.bibstatusid not in('0','2')"
-                strSQL &= " and b.bibid=i.bibid"
                 BIBID = db.GetResult(strSQL)
                 dtBib = db.GetRows(strSQL)
                 If dtBib Is Nothing OrElse dtBib.Rows.Count = 0 Then

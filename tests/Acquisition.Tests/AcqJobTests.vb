@@ -710,6 +710,15 @@ Public Class AcqJobTests
     End Sub
 
     <Fact>
+    Public Sub A10_SuggestedTitleCataloguedWithoutAnIsbnIsARepeat()
+        ' Introduction to Algorithms (bib 6002) is catalogued with no ISBN row.
+        Dim check As New Global.Acquisition.AcqSuggestionClass
+        Dim message = check.CheckRepeat("Introduction to Algorithms", "", "", "", "")
+        Assert.True(check._isRepeat, message)
+        Assert.Equal("6002", check._BIBID)
+    End Sub
+
+    <Fact>
     Public Sub A11_TitleSelectedForOrderingWaitsForItsApprovalDocumentInAnOpenBudget()
         Dim acqbibid = SendSuggestion("2")
         Dim asked = SelectForOrder(acqbibid)
