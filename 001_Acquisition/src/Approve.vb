@@ -407,8 +407,8 @@ Public Class Approve
                               ByVal upid As String, ByRef Comm As Oracle.ManagedDataAccess.Client.OracleCommand) As DataTable
     Dim D As New DataTable
     Dim Q As New BelsaVik.Database.DbExecute
+    Dim Conn As Oracle.ManagedDataAccess.Client.OracleConnection = Nothing
     Try
-      Dim Conn As Oracle.ManagedDataAccess.Client.OracleConnection = Nothing
       If Q.OpenConn(Conn) Then
         strSQL = "select * from"
         strSQL &= " (select i.acqbibid,count(i.acqitemid) as qty,i.price,i.netprice,i.discount,"
@@ -467,6 +467,10 @@ Public Class Approve
     Catch ex As Exception
       MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 21, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
+    Finally
+      If Conn IsNot Nothing Then
+        Conn.Close()
+      End If
     End Try
   End Function
 
@@ -798,7 +802,7 @@ Public Class Approve
           Case acqSort.actdate
             strSQL &= " createdate ,  createtime"
           Case acqSort.publisher
-            strSQL &= " a.publisher"
+            strSQL &= " a.vdname"
         End Select
 
       Else
@@ -866,7 +870,7 @@ Public Class Approve
           Case acqSort.actdate
             strSQL &= " createdate ,  createtime"
           Case acqSort.publisher
-            strSQL &= " a.publisher"
+            strSQL &= " a.vdname"
         End Select
       End If
 
