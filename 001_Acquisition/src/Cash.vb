@@ -1143,6 +1143,7 @@ Public Class Cash
                 dt.Columns.Add("approvername", GetType(String))
                 dt.Columns.Add("approverposition", GetType(String))
                 dt.Columns.Add("unit", GetType(String))
+                dt.Columns.Add("responsediv", GetType(String))
 
                 ' After the loop, exactly one of complete, return and plus is True on each row.
                 dt.Columns.Add("complete", GetType(Boolean))
@@ -1217,6 +1218,8 @@ Public Class Cash
                             .Rows(irow).Item("responseposition") = objClass.GetUserPosition(dt.Rows(irow).Item("responsible"))
                             .Rows(irow).Item("response") = objClass.GetUserNameByMemberid(dt.Rows(irow).Item("responsible"))
 
+                            .Rows(irow).Item("responsediv") = objClass.GetAgencyByMemberid(dt.Rows(irow).Item("responsible"))
+
                             .Rows(irow).Item("approvername") = objClass.GetUserNameByMemberid(dt.Rows(irow).Item("approver"))
                             .Rows(irow).Item("approverposition") = objClass.GetUserPosition(dt.Rows(irow).Item("approver"))
                             .Rows(irow).Item("thaibaht") = objClass.thaibaht(dt.Rows(irow).Item("totalborrowing"))
@@ -1224,6 +1227,7 @@ Public Class Cash
                             sumqty = sumqty + CInt(.Rows(irow).Item("qty").ToString)
 
                             .Rows(irow).Item("body") = .Rows(irow).Item("body").ToString.Replace("[PATRON]", .Rows(irow).Item("response").ToString)
+                            .Rows(irow).Item("body") = .Rows(irow).Item("body").ToString.Replace("[DIVISION]", .Rows(irow).Item("responsediv").ToString)
                             .Rows(irow).Item("body") = .Rows(irow).Item("body").ToString.Replace("[REASON]", .Rows(irow).Item("brcreason").ToString)
 
                             .Rows(irow).Item("body") = .Rows(irow).Item("body").ToString.Replace("[POSITION]", .Rows(irow).Item("responseposition").ToString)
