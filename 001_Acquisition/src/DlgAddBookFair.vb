@@ -273,6 +273,7 @@ Public Class DlgAddBookFair
             da = db.GetRows(strSQL)
             If da.Rows.Count <> 0 And Not da Is Nothing Then
                 dt = da
+                UserID = dt.Rows(0).Item("patronid").ToString
                 Select Case CInt(cmbMatType.SelectedValue.ToString)
 
                     Case 1
@@ -328,7 +329,7 @@ Public Class DlgAddBookFair
             End If
 
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 3, 1) + vbCrLf + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 
@@ -408,6 +409,7 @@ Public Class DlgAddBookFair
                     txtApprover.Text = objClass.GetUserNameByMemberid(UpdatedUserID)
                     txtEmail.Text = objClass.GetUserEmailbyMemberid(UpdatedUserID)
                 End If
+                ptSearch.Dispose()
             End If
         Else
             MessageBox.Show(("The system does not support the Patron module."), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -421,7 +423,7 @@ Public Class DlgAddBookFair
 
     Private Sub btnSelectBudget_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
-            Dim dlg As New DlgSelectBudget2(objPolicy.QueryCurBudgetYear, False)
+            Using dlg As New DlgSelectBudget2(objPolicy.QueryCurBudgetYear, False)
 
             If dlg.ShowDialog = Windows.Forms.DialogResult.OK Then
 
@@ -432,6 +434,7 @@ Public Class DlgAddBookFair
                 txtBBalanceTemp.Text = CDbl(dlg._BalanceTemp).ToString("#,##0.00")
 
             End If
+            End Using
         Catch ex As Exception
 
         End Try
@@ -480,7 +483,7 @@ Public Class DlgAddBookFair
                         objBook.Dispose()
                     End If
 
-                    objBook = New UcBook("new")
+                    objBook = New UcBookFair("new")
                     Me.pnlDetail.Size = objBook.Size
                     Me.pnlDetail.Controls.Add(objBook)
                     objBook.Dock = DockStyle.Fill
@@ -554,7 +557,7 @@ Public Class DlgAddBookFair
                         If CDbl(BookInfo.NETPRICE) = 0 Then
                             BookInfo.NETPRICE = BookInfo.PRICE
                         End If
-                        If BookInfo.PRICE <> "0.00" And BookInfo.NETPRICE <> "0.00" Then
+                        If CDbl(BookInfo.PRICE) <> 0 And CDbl(BookInfo.NETPRICE) <> 0 Then
                             BookInfo.DISCOUNT = ((CDbl(BookInfo.PRICE) - CDbl(BookInfo.NETPRICE)) / CDbl(BookInfo.PRICE) * 100).ToString("###0.00")
                         Else
                             BookInfo.DISCOUNT = "0.00"
@@ -565,7 +568,7 @@ Public Class DlgAddBookFair
                         BookInfo.LANGCODE = ucFair.cmbLanguage.SelectedValue.ToString
                         BookInfo.PRIOID = CInt(ucFair.cmbPriority.SelectedValue.ToString)
 
-                        BookInfo.QUANTITY = CInt(Replace(Replace(ucFair.txtQuantity.Text, ",", ""), ".", ""))
+                        BookInfo.QUANTITY = CInt(Val(Replace(Replace(ucFair.txtQuantity.Text, ",", ""), ".", "")))
                         BookInfo.REASON = ucFair.txtReason.Text
                         BookInfo.LOCATIONID = CInt(cmbLocation.SelectedValue.ToString)
                         BookInfo.MATTYPEID = CInt(cmbMatType.SelectedValue.ToString)
@@ -651,7 +654,7 @@ Public Class DlgAddBookFair
                             BookInfo.REPEATNOTE = REPEATNOTE
                             BookInfo.BIBID = BIBID
                             BookInfo.RACQBIBID = objSuggestion._ACQBIBID
-                            If objSuggestion._isRepeat Then
+                            If repeatflag Then
                                 BookInfo.REPEATFLAG = 1
                             Else
                                 BookInfo.REPEATFLAG = 0
@@ -668,7 +671,7 @@ Public Class DlgAddBookFair
                             End If
                         End If
 
-                        If objSuggestion._isRepeat Then
+                        If BookInfo.REPEATFLAG = 1 Then
                             Dim dt As New DataTable
                             dt = objPolicy.MaxRepeat
                             If dt.Rows(0).Item("buyflag").ToString = "0" Then
@@ -687,7 +690,7 @@ Public Class DlgAddBookFair
 
                         End If
                         Me.Cursor = Cursors.Default
-                        Dim dlg As New DlgMsgDuplicate(ErrorMessageRepeat, objSuggestion._isRepeat, BookInfo.TITLE, True)
+                        Using dlg As New DlgMsgDuplicate(ErrorMessageRepeat, BookInfo.REPEATFLAG = 1, BookInfo.TITLE, True)
                         If dlg.ShowDialog = DialogResult.OK Then
                             If OK Then
                                 Me.Cursor = Cursors.WaitCursor
@@ -701,6 +704,7 @@ Public Class DlgAddBookFair
                             End If
 
                         End If
+                        End Using
 
                     End If
                     Me.Cursor = Cursors.Default

@@ -405,4 +405,38 @@ Public Class QuotationBookFairEDBTests
         Assert.True(Scalar("select count(*) from lib_acqitem i join lib_acqexamine e on e.acqitemid = i.acqitemid where e.status = 1 and i.processid = 602 and i.acqbibid = " & acqbibid) = "2", String.Join(" | ", asked))
         form.Close()
     End Sub
+
+    <Fact>
+    Public Sub A29_BookFairTitleSavedAfterBooksIsChosenAgain()
+        ' On the selection screen's book-fair dialog the officer picks maps, then books again.
+        Dim selection = Open("selectacq")
+        Dim handlers = New Dictionary(Of String, Action(Of Form)) From {{"DlgSelectBudget2", Sub(d)
+                                                                                            Dim g = Session.Find(Of DataGridView)(d, "tgvBudget")
+                                                                                            g.CurrentCell = g.Rows(0).Cells(0)
+                                                                                            Session.Raise(d, "btnOK_Click", Nothing, EventArgs.Empty)
+                                                                                        End Sub},
+                                                                    {"DlgAddBookFair", Sub(d)
+                                                                                           Dim type = Session.Find(Of ComboBox)(d, "cmbMatType")
+                                                                                           For Each v In {4, 1}
+                                                                                               Global.Acquisition.ComboValue.SelectValue(type, v)
+                                                                                               Session.Raise(d, "cmbMatType_SelectionChangeCommitted", Nothing, EventArgs.Empty)
+                                                                                           Next
+                                                                                           Session.Find(Of TextBox)(d, "txtBookTitle").Text = "แผนที่เล่าเรื่อง"
+                                                                                           Session.Find(Of TextBox)(d, "txtAuthor").Text = "มาลัย ชูพินิจ"
+                                                                                           Session.Find(Of TextBox)(d, "txtISBN").Text = "9786160000307"
+                                                                                           Session.Find(Of TextBox)(d, "txtPrice").Text = "200.00"
+                                                                                           Session.Find(Of TextBox)(d, "txtNetprice").Text = "180.00"
+                                                                                           Session.Find(Of TextBox)(d, "txtQuantity").Text = "1"
+                                                                                           Session.Find(Of TextBox)(d, "txtReason").Text = "งานสัปดาห์หนังสือ"
+                                                                                           Global.Acquisition.ComboValue.SelectValue(Session.Find(Of ComboBox)(d, "cmbBookShop"), 1)
+                                                                                           Session.Raise(d, "btnSelectBudget_Click", Nothing, EventArgs.Empty)
+                                                                                           Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                                                                       End Sub}}
+        Dim asked = Run("Yes", Sub() Session.Raise(selection, "tsbBookFair_Click", Nothing, EventArgs.Empty), handlers)
+        selection.Close()
+        Dim acqbibid = Scalar("select max(b.acqbibid) from lib_acqbib b join lib_acqitem i on i.acqbibid = b.acqbibid where b.title = 'แผนที่เล่าเรื่อง' and i.isbookfair = 1 and i.bookshop = 1")
+        Assert.True(acqbibid <> "", String.Join(" | ", asked))
+        ' Set aside, out of the other book-fair test's lists.
+        db.Execute("update lib_acqitem set processid = 99 where acqbibid = " & acqbibid)
+    End Sub
 End Class
