@@ -95,7 +95,7 @@ Public Class DlgAddCashNo
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
-        DialogResult = DialogResult.OK
+        DialogResult = DialogResult.Cancel
         Me.Close()
     End Sub
 #End Region
