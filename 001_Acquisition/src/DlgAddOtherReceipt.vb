@@ -177,18 +177,8 @@ Public Class DlgAddOtherReceipt
                     pCmd.ExecuteNonQuery()
 
                     'GET KEY INVOICE
-                    Dim invid As String = ""
-                    ' The examine row is linked to the invoice through this id, read back on the
-                    ' same connection and transaction, so it must run after the invoice insert and
-                    ' before the examine insert.
-                    strSQL = "select max(INVID) as invid from lib_acqinvoice"
-                    oCmd.CommandText = strSQL
-                    Dim oReader As Oracle.ManagedDataAccess.Client.OracleDataReader = oCmd.ExecuteReader
-                    If oReader.HasRows Then
-                        oReader.Read()
-                        invid = oReader.Item("invid").ToString
-                    End If
-                    oReader.Close()
+                    ' The examine row is linked to the invoice just inserted, whose id is invoiceID.
+                    Dim invid As String = invoiceID
 
                     'INSERT TO LIB_ACQOTHEREXAMINE
                     strSQL = "insert into LIB_ACQOTHEREXAMINE(EXCDATE,EXCTIME,INVID,STATUS,NOTE,PRICE,EXCNO,EXCTEAMID,OFFICERID,UPID)"
