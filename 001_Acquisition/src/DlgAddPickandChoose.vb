@@ -25,9 +25,11 @@ Public Class DlgAddPickandChoose
 
                 '--ตรวจสอบไม่ให้ซ้ำ--
                 Dim dup As New DlgMsgDuplicate(duplicate, objEDb._isRepeat, objClass.ReTextToInsert(txtTitle.Text), True)
+                Dim dupResult As Windows.Forms.DialogResult = dup.ShowDialog
+                dup.Dispose()
                 ' Unless the duplicate dialog returns OK, nothing is saved and this form stays
                 ' open.
-                If dup.ShowDialog = Windows.Forms.DialogResult.OK Then
+                If dupResult = Windows.Forms.DialogResult.OK Then
                     Dim flag_repeat As String = ""
                     If (objEDb._isRepeat = True) Then
                         flag_repeat = "1"
