@@ -89,8 +89,10 @@ Public Class DlgAddReceipt
                     Exit Sub
                 End If
             Else
-                ' An empty box is set to 0.00 without recomputing the total.
+                ' An empty box is set to 0.00 and the total is recomputed.
                 txtTransfer.Text = "0.00"
+                sum = CDbl(txtTransfer.Text) + CDbl(txtTax.Text)
+                txtTotalMoney.Text = sum.ToString("#,##0.00")
             End If
 
         Catch oe As Exception
@@ -116,6 +118,8 @@ Public Class DlgAddReceipt
                 End If
             Else
                 txtTax.Text = "0.00"
+                sum = CDbl(txtTransfer.Text) + CDbl(txtTax.Text)
+                txtTotalMoney.Text = sum.ToString("#,##0.00")
             End If
         Catch oe As Exception
         End Try

@@ -542,6 +542,21 @@ Public Class AcqJobTests
     End Sub
 
     <Fact>
+    Public Sub A14_ReceiptDeliveryCostClearedAgainCutsNothing()
+        Dim d As New Global.Acquisition.DlgAddReceipt("RC900", 0, "", Global.Acquisition.DlgAddReceipt.type.resource)
+        Dim transfer = Field(Of TextBox)(d, "txtTransfer")
+        Field(Of TextBox)(d, "txtTax").Text = "0.00"
+        transfer.Text = "50"
+        Session.Raise(d, "txtTransfer_Leave", transfer, EventArgs.Empty)
+        Assert.Equal("50.00", Field(Of TextBox)(d, "txtTotalMoney").Text)
+        ' The cost emptied shows 0.00, and the total that the save cuts from the budget follows it.
+        transfer.Text = ""
+        Session.Raise(d, "txtTransfer_Leave", transfer, EventArgs.Empty)
+        Assert.Equal("0.00", Field(Of TextBox)(d, "txtTotalMoney").Text)
+        d.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub A19_BudgetHistoryShowsTheReceivedTitlesCharge()
         ReceiveTitle(OrderTitle("7"), "RC002")
         Dim form = Open("transaction")
