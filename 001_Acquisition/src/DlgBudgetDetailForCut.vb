@@ -39,7 +39,7 @@ Public Class DlgBudgetDetailForCut
             Next
             Return dt
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
 
