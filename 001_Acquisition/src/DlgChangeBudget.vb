@@ -159,7 +159,7 @@ Public Class DlgChangeBudget
                     ' The last cell is quantity times net price, e.g. qty 3 and net price 250.00
                     ' give "750.00". A DBNull in any numeric field makes CDbl or CInt throw,
                     ' leaving the rows added so far and showing error 06.formID.2.1.
-                    dgvResource.Rows.Add(CStr(False), (i + 1).ToString, .Rows(i)("acqbibid").ToString, .Rows(i)("repeat").ToString, .Rows(i)("itemTitle").ToString, .Rows(i)("ISBN").ToString, .Rows(i)("VDNAME").ToString, .Rows(i)("year").ToString, .Rows(i)("edition").ToString, CDbl(.Rows(i)("price").ToString).ToString("#,##0.00"), CDbl(.Rows(i)("discount").ToString).ToString("#,##0.00"), CDbl(.Rows(i)("netprice").ToString).ToString("#,##0.00"), (CInt(.Rows(i)("qty").ToString) * CDbl(.Rows(i)("netprice").ToString)).ToString("#,##0.00"))
+                    dgvResource.Rows.Add(CStr(False), (i + 1).ToString, .Rows(i)("acqbibid").ToString, .Rows(i)("repeat").ToString, .Rows(i)("itemTitle").ToString, .Rows(i)("ISBN").ToString, .Rows(i)("VDNAME").ToString, .Rows(i)("year").ToString, .Rows(i)("edition").ToString, CDbl(.Rows(i)("price").ToString).ToString("#,##0.00"), CDbl(.Rows(i)("discount").ToString).ToString("#,##0.00"), CDbl(.Rows(i)("netprice").ToString).ToString("#,##0.00"), .Rows(i)("qty").ToString, (CInt(.Rows(i)("qty").ToString) * CDbl(.Rows(i)("netprice").ToString)).ToString("#,##0.00"))
 
                 Next
             End With
