@@ -36,6 +36,7 @@ Public Class DlgClaimStatus
             If db.GetError = "" Then
                 Return True
             Else
+                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 1, 1) & vbCrLf & db.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Return False
             End If
 
