@@ -200,12 +200,14 @@ Partial Public Class DlgCreateRecord
     Private Sub tbxprice_Leave(sender As Object, e As EventArgs) Handles tbxprice.Leave
         If tbxprice.TextLength <> 0 Then
             ' Reformats to two decimals with grouping, so 1234.5 becomes "1,234.50".
-            tbxprice.Text = Format(CDec(tbxprice.Text), "#,##0.00")
+            Dim v As Decimal
+            If Decimal.TryParse(tbxprice.Text, v) Then tbxprice.Text = Format(v, "#,##0.00")
         End If
     End Sub
     Private Sub tbxnetprice_Leave(sender As Object, e As EventArgs) Handles tbxnetprice.Leave
         If tbxnetprice.TextLength <> 0 Then
-            tbxnetprice.Text = Format(CDec(tbxnetprice.Text), "#,##0.00")
+            Dim v As Decimal
+            If Decimal.TryParse(tbxnetprice.Text, v) Then tbxnetprice.Text = Format(v, "#,##0.00")
         End If
     End Sub
     Private Sub btnOEvi_Click(sender As Object, e As EventArgs) Handles btnOEvi.Click
