@@ -346,7 +346,7 @@ Partial Public Class DlgCreateRecord
         If InStr(txID, "/Quantity/") > 0 Then
             ' AndAlso keeps CInt from running on an empty box. The quantity must parse to a value
             ' of 1 or more.
-            If (tbxquantity.TextLength <> 0) AndAlso (CInt(tbxquantity.Text) > 0) Then
+            If (tbxquantity.TextLength <> 0) AndAlso IsNumeric(tbxquantity.Text) AndAlso (CInt(tbxquantity.Text) > 0) Then
                 txR = txR & "1"
             Else
                 txR = txR & "0"
@@ -739,6 +739,7 @@ Partial Public Class DlgCreateRecord
                         DupCheck = False
                     End If
                 End If
+                Form_DlgMessageDup.Dispose()
             End If
         Else
             DupCheck = True
