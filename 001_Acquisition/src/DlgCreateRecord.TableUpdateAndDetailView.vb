@@ -6,6 +6,7 @@ Partial Public Class DlgCreateRecord
     Private Function EditUpdateDT() As Boolean
         ' NewRow only creates a detached row. In edit mode it is never added and is discarded.
         Dim newRow As DataRow = dtRecord.NewRow
+        Dim editRow As DataRow = Nothing
         Try
             ' FlagForm 1 appends a new row. Any other value edits the rows whose ACQRECID equals
             ' Me.ACQRECID.
@@ -98,7 +99,7 @@ Partial Public Class DlgCreateRecord
                     newRow("INVOICEEVDPATH") = .INVOICEEVDPATH
                     newRow("ACQRECSOURCEID") = .ACQRECSOURCEID
                     newRow("ACQRECSOURCE") = .ACQRECSOURCEIDNAME
-                    If Not .PROCESSID Is Nothing Then newRow("PROCESSID") = CDec(.PROCESSID) Else newRow("PROCESSID") = DBNull.Value
+                    If Not .PROCESSID Is Nothing AndAlso .PROCESSID <> "" Then newRow("PROCESSID") = CDec(.PROCESSID) Else newRow("PROCESSID") = DBNull.Value
                     newRow("PROCESSNAME") = .PROCESSNAME
                     ' The duplicate flags are stored as the strings "1" and "0", not as numbers.
                     If Me.DupACQ Then
@@ -124,6 +125,8 @@ Partial Public Class DlgCreateRecord
                         ' row is overwritten. If no row matches, the function returns False
                         ' without any message.
                         If row("ACQRECID").ToString = Me.ACQRECID Then
+                            editRow = row
+                            row.BeginEdit()
                             row("ACQRECTYPEID") = .ACQRECTYPEID
                             row("TYPENAME") = .ACQRECTYPENAME
                             row("COMPLETEFLAG") = 1D
@@ -138,7 +141,7 @@ Partial Public Class DlgCreateRecord
                             row("ISBNISSN") = tbxisn.Text
                             row("LANGCODE") = .LANGCODE
                             row("LANGUAGE") = .LANGCODENAME
-                            If .PUBLISHERID.Length <> 0 Then
+                            If Not .PUBLISHERID Is Nothing AndAlso .PUBLISHERID.Length <> 0 Then
                                 row("PUBLISHERID") = .PUBLISHERID
                             Else
                                 row("PUBLISHERID") = DBNull.Value
@@ -223,6 +226,8 @@ Partial Public Class DlgCreateRecord
                             Else
                                 row("DupDBFlag") = "0"
                             End If
+                            row.EndEdit()
+                            editRow = Nothing
                             EditUpdateDT = True
                         End If
                     Next
@@ -231,8 +236,8 @@ Partial Public Class DlgCreateRecord
             End If
         Catch ex As Exception
             ' Any conversion failure lands here. In the new-row branch nothing has been added yet.
-            ' In the edit branch, the columns already written to a matched row keep their new
-            ' values.
+            ' In the edit branch, the matched row being written reverts to its earlier values.
+            If editRow IsNot Nothing Then editRow.CancelEdit()
             EditUpdateDT = False
             MessageBox.Show(ex.Message)
         End Try
@@ -259,8 +264,8 @@ Partial Public Class DlgCreateRecord
         Try
 
             Dim data = acqRecord.GetCurrentRecordData(Me.ACQRECCODE)
-            ' An ACQRECCODE with no saved row throws here. The empty outer Catch then leaves every
-            ' field as it was.
+            ' An ACQRECCODE with no saved row throws here. The outer Catch then reports the error
+            ' and leaves every field as it was.
             Dim row As DataRow = data.Rows(0)
             Dim user = row("USERID").ToString
             Dim info = acqRecord.GetInfo(user)
@@ -274,8 +279,8 @@ Partial Public Class DlgCreateRecord
                 Me.tbxtel.Text = info.Rows(0)("tel").ToString
                 Me.tbxemail.Text = info.Rows(0)("email").ToString
             End If
-            ' CInt throws on an empty type ID. The outer Catch then silently skips every field
-            ' below, so the dialog shows a partly loaded request.
+            ' CInt throws on an empty type ID. The outer Catch then reports the error and skips
+            ' every field below, so the dialog shows a partly loaded request.
             SelectValue(Me.cbbType, CInt(row("ACQRECTYPEID").ToString))
             Me.tbxname.Text = row("TITLE").ToString
             Me.tbxauthor.Text = row("AUTHOR").ToString
@@ -331,7 +336,7 @@ Partial Public Class DlgCreateRecord
             Catch ex As Exception
                 SelectValue(Me.cbbPrio, -1)
             End Try
-            Me.Vendorid = row("prioid").ToString
+            Me.Vendorid = row("vdid").ToString
             Me.tbxreason.Text = row("reason").ToString
             Me.tbxvendor.Text = row("vendor").ToString
             ' An empty or non-numeric price throws into the outer Catch, and the budget, process,
@@ -379,7 +384,7 @@ Partial Public Class DlgCreateRecord
 
             row = Nothing
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class
