@@ -82,6 +82,10 @@ Public Class DlgCurrency
         ' Changing currency updates rate and perunit only; the converted amount is recalculated on
         ' the next leave or Enter in the amount box.
         currate = objPolicy.GetExchangeRate(cmbCurrency.SelectedValue.ToString)
+        If currate Is Nothing OrElse currate.Rows.Count = 0 Then
+            MessageBox.Show("No exchange rate found for " & cmbCurrency.SelectedValue.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
         rate = currate.Rows(0)("rate").ToString
         perunit = CInt(currate.Rows(0)("perunit").ToString)
         lblRate.Text = rate
@@ -90,8 +94,13 @@ Public Class DlgCurrency
     Private Sub cmbCurrency_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles cmbCurrency.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
+                If cmbCurrency.SelectedValue Is Nothing Then Exit Sub
                 Dim currate As New DataTable
                 currate = objPolicy.GetExchangeRate(cmbCurrency.SelectedValue.ToString)
+                If currate Is Nothing OrElse currate.Rows.Count = 0 Then
+                    MessageBox.Show("No exchange rate found for " & cmbCurrency.SelectedValue.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    Exit Sub
+                End If
                 rate = currate.Rows(0)("rate").ToString
                 perunit = CInt(currate.Rows(0)("perunit").ToString)
                 lblRate.Text = rate
@@ -99,8 +108,10 @@ Public Class DlgCurrency
         End Select
     End Sub
     Private Sub cmbCurrency_Leave(sender As System.Object, e As System.EventArgs) Handles cmbCurrency.Leave
+        If cmbCurrency.SelectedValue Is Nothing Then Exit Sub
         Dim currate As New DataTable
         currate = objPolicy.GetExchangeRate(cmbCurrency.SelectedValue.ToString)
+        If currate Is Nothing OrElse currate.Rows.Count = 0 Then Exit Sub
         rate = currate.Rows(0)("rate").ToString
         perunit = CInt(currate.Rows(0)("perunit").ToString)
         lblRate.Text = rate
