@@ -247,7 +247,7 @@ Public Class DlgDupDetail
 
                 .Rows(intCount).Cells(0).Style.BackColor = Color.DimGray
                 .Rows(intCount).Cells(0).Style.ForeColor = Color.White
-                If InStr(DupFieldMark.ToUpper, Field) > 0 Then
+                If InStr(DupFieldMark.ToUpper, Field.ToUpper) > 0 Then
                     .Rows(intCount).Cells(1).Style.BackColor = Me._backColor
                 End If
                 intCount += 1
@@ -357,7 +357,7 @@ Public Class DlgDupDetail
     End Sub
 
     Private Sub TCL_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TCL.SelectedIndexChanged
-        Dim eventArgs As New DataGridViewCellEventArgs(0, 0)
+        Dim eventArgs As New DataGridViewCellEventArgs(2, 0)
         If TCL.SelectedTab Is FileRecord Then
             dgvDetailFileRecord_CellClick(sender, eventArgs)
         ElseIf TCL.SelectedTab Is ACQRecord Then
@@ -371,16 +371,16 @@ Public Class DlgDupDetail
     Private Sub BtnWorksheet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnWorksheet.Click
         ' The editor is loaded by reflection from the Cataloging folder beside this application.
         ' The type name is the assembly name plus ".FrmMarcEditor".
-        Dim a As Reflection.Assembly = Reflection.Assembly.LoadFrom(My.Application.Info.DirectoryPath & "\Cataloging\Cataloging.exe")
-        Dim objType As Type = a.GetType(a.GetName.Name & ".FrmMarcEditor")
-        ' If the type is not found, GetType returns Nothing, this is False, and nothing opens.
-        Dim implTest As Boolean = GetType(BelsaVik.ItfMarcEditor).IsAssignableFrom(objType)
-
-        ' The grid must have a current row when the button is pressed.
-        Dim rowIndex As Integer = Me.dgvSHowDetailDB.CurrentRow.Index
-        Dim bibnumber As String = dgvSHowDetailDB.Rows(rowIndex).Cells(2).Value.ToString()
-
         Try
+            Dim a As Reflection.Assembly = Reflection.Assembly.LoadFrom(My.Application.Info.DirectoryPath & "\Cataloging\Cataloging.exe")
+            Dim objType As Type = a.GetType(a.GetName.Name & ".FrmMarcEditor")
+            ' If the type is not found, GetType returns Nothing, this is False, and nothing opens.
+            Dim implTest As Boolean = GetType(BelsaVik.ItfMarcEditor).IsAssignableFrom(objType)
+
+            ' The grid must have a current row when the button is pressed.
+            Dim rowIndex As Integer = Me.dgvSHowDetailDB.CurrentRow.Index
+            Dim bibnumber As String = dgvSHowDetailDB.Rows(rowIndex).Cells(2).Value.ToString()
+
             If implTest Then
                 Dim d As BelsaVik.ItfMarcEditor = CType(Activator.CreateInstance(objType), BelsaVik.ItfMarcEditor)
                 Dim winForm As Form = d.getForm(bibnumber, BelsaVik.OpenBibMode.EditBib_0_0_1)
@@ -425,6 +425,7 @@ Public Class DlgDupDetail
 
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
     End Sub
