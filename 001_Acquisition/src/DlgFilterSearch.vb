@@ -139,7 +139,7 @@ Partial Public Class DlgFilterSearch
         cbbCreateOfficer.ValueMember = "CREATEOFFICER"
         Dim FilterCREATEOFFICER As String = String.Format("CREATEOFFICER in ({0})", CREATEOFFICER)
         Dim dtvCREATEOFFICER As New DataView(ValueGrobal.GetCreateOfficer, FilterCREATEOFFICER, "", DataViewRowState.CurrentRows)
-        cbbCreateOfficer.DataSource = dtvCREATEOFFICER.Table
+        cbbCreateOfficer.DataSource = dtvCREATEOFFICER.ToTable
         ' cbbProcess
         cbbProcess.DisplayMember = "PROCESSNAME"
         cbbProcess.ValueMember = "PROCESSID"
@@ -315,29 +315,29 @@ Partial Public Class DlgFilterSearch
 
         Dim ValueSplit As String = ValueGrobal.GetFilter
         ' Entries end with ChrW(19), so the last element after Split is empty and matches no key.
-        ' Keys are found by substring search, not exact match, so each key name must not occur
-        ' inside another entry.
+        ' Keys are matched exactly against the text before the first ChrW(18) of each entry.
         Dim Filters() As String = ValueSplit.Split(ChrW(19))
         ' This color marks fields that were restored from a saved filter.
         Dim c As Color = Color.FromArgb(174, 205, 220)
         For Each item In Filters
-            If InStr(item, "Title") > 0 Then
+            Dim itemKey As String = item.Split(ChrW(18))(0)
+            If itemKey = "Title" Then
                 Dim ValueInTitle() As String = item.Split(ChrW(18))
                 tbTitle.Text = ValueInTitle(1)
                 tbTitle.BackColor = c
             End If
-            If InStr(item, "Author") > 0 Then
+            If itemKey = "Author" Then
                 Dim ValueInAuthor() As String = item.Split(ChrW(18))
                 tbAuthor.Text = ValueInAuthor(1)
                 tbAuthor.BackColor = c
             End If
-            If InStr(item, "ISN") > 0 Then
+            If itemKey = "ISN" Then
                 Dim ValueInISN() As String = item.Split(ChrW(18))
                 tbISN.Text = ValueInISN(1)
                 tbISN.BackColor = c
             End If
             'CreateDate
-            If InStr(item, "CreateDate") > 0 Then
+            If itemKey = "CreateDate" Then
                 Dim ValueInCreateDate() As String = item.Split(ChrW(18))
                 cbCreateDate.Checked = True
                 ' ParseExact throws unless both stored dates are exactly yyyyMMdd.
@@ -346,13 +346,13 @@ Partial Public Class DlgFilterSearch
                 cbbCreateDate.BackColor = c
             End If
             'Complete
-            If InStr(item, "Complete") > 0 Then
+            If itemKey = "Complete" Then
                 Dim ValueInComplete() As String = item.Split(ChrW(18))
                 SelectValue(cbbComplete, ValueInComplete(1))
                 cbbComplete.BackColor = c
             End If
             'BudgetID
-            If InStr(item, "BudgetID") > 0 Then
+            If itemKey = "BudgetID" Then
                 Dim ValueInBudgetID() As String = item.Split(ChrW(18))
                 BudgetID = ValueInBudgetID(1)
                 ' A budget-only entry tints the search button, and a unit entry tints the text
@@ -363,70 +363,70 @@ Partial Public Class DlgFilterSearch
                 ' must set before Show for the restored text to be right.
                 tbxBudgetUnit.Text = String.Format("{0} > All", BudgetName)
             End If
-            If InStr(item, "UnitID") > 0 Then
+            If itemKey = "UnitID" Then
                 Dim ValueInUnitID() As String = item.Split(ChrW(18))
                 UnitID = ValueInUnitID(1)
                 tbxBudgetUnit.BackColor = c
                 tbxBudgetUnit.Text = String.Format("{0} > {1}", BudgetName, UnitName)
             End If
             'SetType
-            If InStr(item, "SetType") > 0 Then
+            If itemKey = "SetType" Then
                 Dim ValueInSetType() As String = item.Split(ChrW(18))
                 SelectValue(cbbSetType, ValueInSetType(1))
                 cbbSetType.BackColor = c
             End If
             'Location
-            If InStr(item, "Location") > 0 Then
+            If itemKey = "Location" Then
                 Dim ValueInLocation() As String = item.Split(ChrW(18))
                 SelectValue(cbbLocation, ValueInLocation(1))
                 cbbLocation.BackColor = c
             End If
             'Langcode
-            If InStr(item, "Langcode") > 0 Then
+            If itemKey = "Langcode" Then
                 Dim ValueInLangcode() As String = item.Split(ChrW(18))
                 SelectValue(cbbLangcode, ValueInLangcode(1))
                 cbbLangcode.BackColor = c
             End If
             'CreateOfficer
-            If InStr(item, "CreateOfficer") > 0 Then
+            If itemKey = "CreateOfficer" Then
                 Dim ValueInCreateOfficer() As String = item.Split(ChrW(18))
                 SelectValue(cbbCreateOfficer, ValueInCreateOfficer(1))
                 cbbCreateOfficer.BackColor = c
             End If
             'Vendor
-            If InStr(item, "Vendor") > 0 Then
+            If itemKey = "Vendor" Then
                 Dim ValueInVendor() As String = item.Split(ChrW(18))
                 VendorID = ValueInVendor(1)
                 tbxvendor.BackColor = c
                 tbxvendor.Text = VendorName
             End If
             'Publisher
-            If InStr(item, "Publisher") > 0 Then
+            If itemKey = "Publisher" Then
                 Dim ValueInPublisher() As String = item.Split(ChrW(18))
                 PublisherID = ValueInPublisher(1)
                 tbxpublisher.BackColor = c
                 tbxpublisher.Text = PublisherName
             End If
-            If InStr(item, "SuggestionPerson") > 0 Then
+            If itemKey = "SuggestionPerson" Then
                 Dim ValueInSuggestionPerson() As String = item.Split(ChrW(18))
                 SuggestionPersonID = ValueInSuggestionPerson(1)
                 tbxSuggestionPerson.BackColor = c
                 tbxSuggestionPerson.Text = SuggestionPersonName
             End If
             'Process
-            If InStr(item, "Process") > 0 Then
+            If itemKey = "Process" Then
                 Dim ValueInProcess() As String = item.Split(ChrW(18))
                 SelectValue(cbbProcess, ValueInProcess(1))
                 cbbProcess.BackColor = c
             End If
             'ONUM
-            If InStr(item, "ONUM") > 0 Then
+            If itemKey = "ONUM" Then
                 Dim ValueInONUM() As String = item.Split(ChrW(18))
                 tbONUM.Text = ValueInONUM(1)
                 tbONUM.BackColor = c
             End If
             'INUM
-            If InStr(item, "INUM") > 0 Then
+            If itemKey = "INUM" Then
                 Dim ValueInINUM() As String = item.Split(ChrW(18))
                 tbINUM.Text = ValueInINUM(1)
                 tbINUM.BackColor = c
