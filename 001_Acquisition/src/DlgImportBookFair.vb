@@ -98,6 +98,7 @@ Public Class DlgImportBookFair
     Dim checkRepeatNote As String
     Dim checkSLID As String
     Dim sumprice As Double = 0.0
+    Dim _BFID As String = ""
 
     Public Property budgetid() As String
         Get
@@ -159,6 +160,7 @@ Public Class DlgImportBookFair
 
         If TypeFile = ".xls" Or TypeFile = ".xlsx" Or TypeFile = ".csv" Then
             oexcel = CreateObject("Excel.Application")
+            EndImport()
             Dim fi As New FileInfo(txtFile.Text)
             If Not fi.Exists Then
                 Application.DoEvents()
@@ -180,7 +182,7 @@ Public Class DlgImportBookFair
                 End If
                 sumprice = 0.0
                 For Each r As DataRow In rDT.Rows
-                    sumprice += r("NET PRICE").ToString
+                    sumprice += CDbl(r("NET PRICE").ToString) * Val(r("QUANTITY").ToString)
                 Next
             End If
         Else
@@ -202,16 +204,19 @@ Public Class DlgImportBookFair
                     rDT = New DataTable
                     ExcelConn.Open()
                     da2.Fill(rDT)
+                    ExcelConn.Close()
                     rowsCount = rDT.Rows.Count
 
                     EndImport()
                 Case ".xlsx"
-                    CnStr = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source='" + filePath + " ';" + "Extended Properties=Excel 8.0;"
+                    CnStr = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source='" + filePath + " ';" + "Extended Properties=""Excel 12.0 Xml;HDR=YES"";"
                     Dim ExcelConn As OleDbConnection = New OleDbConnection(CnStr)
                     Dim ExcelComm As OleDbCommand = New OleDbCommand("select * from [sheet1$]", ExcelConn)
                     Dim da3 As New OleDbDataAdapter(ExcelComm)
+                    rDT = New DataTable
                     ExcelConn.Open()
                     da3.Fill(rDT)
+                    ExcelConn.Close()
                     rowsCount = rDT.Rows.Count
 
                     EndImport()
@@ -222,7 +227,7 @@ Public Class DlgImportBookFair
             End Select
             sumprice = 0.0
             For Each r As DataRow In rDT.Rows
-                sumprice += r("NET PRICE").ToString
+                sumprice += CDbl(r("NET PRICE").ToString) * Val(r("QUANTITY").ToString)
             Next
         Catch ex As Exception
             MessageBox.Show("Can not open file.", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -261,6 +266,7 @@ Public Class DlgImportBookFair
         Try
             If TypeFile = ".xls" Or TypeFile = ".xlsx" Or TypeFile = ".csv" Then
                 oexcel = CreateObject("Excel.Application")
+                EndImport()
 
                 Dim fi As New FileInfo(txtFile.Text)
                 If Not fi.Exists Then
@@ -294,6 +300,7 @@ Public Class DlgImportBookFair
     Private Function GetPrioID() As String
         Try
             Dim prioid As String = ""
+            Dim strSQL As String = ""
             strSQL = "select prioid from lib_acqprio where weight=0"
             Dim db As New BelsaVik.Database.DbExecute
             prioid = db.GetResult(strSQL)
@@ -309,6 +316,7 @@ Public Class DlgImportBookFair
 
     Private Function Insert_AcqItem() As Boolean
         Dim BFID As String = ""
+        Dim strSQL As String = ""
         Dim checkDuplicate As Boolean = False
         Dim _addDate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1")
         Dim _addDate2 As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd")
@@ -322,7 +330,7 @@ Public Class DlgImportBookFair
             cmd.Transaction = tran
 
             Try
-                strSQL = "SELECT MAX(BFID) as BFID FROM LIB_ACQBOOKFAIR"
+                strSQL = "SELECT BFID FROM LIB_ACQBOOKFAIR WHERE BFID=" & _BFID
                 cmd.CommandText = strSQL
                 Dim dr As OracleDataReader
                 dr = cmd.ExecuteReader()
@@ -374,7 +382,7 @@ Public Class DlgImportBookFair
                     cmd.Parameters.Clear()
 
                     'Get Current ACQBIBID
-                    strSQL = "SELECT MAX(ACQBIBID) as ACQBIBID FROM LIB_ACQBIB"
+                    strSQL = "SELECT lib_acqbib_seq.currval as ACQBIBID FROM dual"
                     cmd.CommandText = strSQL
                     dr = cmd.ExecuteReader()
                     If dr.HasRows Then
@@ -449,7 +457,7 @@ Public Class DlgImportBookFair
                     cmd.Parameters.Clear()
 
                     'Get Current AcqItemID
-                    strSQL = "SELECT MAX(ACQITEMID) as ACQITEMID FROM LIB_ACQITEM"
+                    strSQL = "SELECT lib_acqitem_seq.currval as ACQITEMID FROM dual"
                     cmd.CommandText = strSQL
                     dr = cmd.ExecuteReader()
                     If dr.HasRows Then
@@ -610,7 +618,7 @@ Public Class DlgImportBookFair
         osheet.Range("J1").Value = "PUBLISHER"
         osheet.Range("K1").Value = "BOOKSHOP"
 
-        For i As Integer = (countComplete + countError + 1) To rowsCount
+        For i As Integer = (countComplete + countError) To rowsCount - 1
             eRow += 1
             writeExcel(eRow, i)
         Next
@@ -672,8 +680,13 @@ Public Class DlgImportBookFair
             strSQL += "," & BelsaVik.Library.LibConfig.LocationID
             strSQL += ")"
             db.Execute(strSQL)
+            If db.GetError <> "" Then Throw New Exception(db.GetError)
+            _BFID = BFID
+            b_total = 0.0
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 2, 1) + vbNewLine + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            btnImport.Enabled = True
+            Exit Sub
         End Try
 
         If ImportBook() Then
@@ -764,7 +777,7 @@ Public Class DlgImportBookFair
                                 _NETPRICE = _PRICE
                             End If
 
-                            If _PRICE <> "0.00" And _NETPRICE <> "0.00" Then
+                            If CDbl(_PRICE) <> 0 And CDbl(_NETPRICE) <> 0 Then
                                 _DISCOUNT = ((((CDbl(_PRICE) - CDbl(_NETPRICE)) / CDbl(_PRICE)) * 100).ToString("###0.00"))
                             Else : _DISCOUNT = "0.00"
                             End If
@@ -802,6 +815,8 @@ Public Class DlgImportBookFair
                                 countError += 1
                             ElseIf Insert_AcqItem() Then
                                 countComplete += 1
+                            Else
+                                countError += 1
                             End If
                         End If
                         bgWorker.ReportProgress((countComplete + countError) * 100 / rowsCount)
@@ -895,7 +910,7 @@ Public Class DlgImportBookFair
             Dim dt As New DataTable
             Dim row2 As DataRow
 
-            Dim c2() As String = tmp(0).Split(",")
+            Dim c2() As String = SplitCsvLine(tmp(0))
             Dim tdt As String
             For Each column As String In c2
                 dt.Columns.Add(column.ToString)
@@ -903,11 +918,11 @@ Public Class DlgImportBookFair
             tdt = ""
             For Each Str As String In tmp
                 row2 = dt.NewRow()
-                tdt = Str.Replace(Convert.ToString(ChrW(13)), "")
+                tdt = Str.Replace(Convert.ToString(ChrW(13)), "").Replace(Convert.ToString(ChrW(10)), "")
                 If tdt = "" Then
                     Exit For
                 End If
-                row2.ItemArray = tdt.Split(",")
+                row2.ItemArray = SplitCsvLine(tdt)
                 dt.Rows.Add(row2)
             Next
             dt.Rows(0).Delete()
@@ -918,6 +933,16 @@ Public Class DlgImportBookFair
         End Try
 
 
+    End Function
+
+    Private Function SplitCsvLine(ByVal line As String) As String()
+        Using parser As New Microsoft.VisualBasic.FileIO.TextFieldParser(New StringReader(line))
+            parser.TextFieldType = Microsoft.VisualBasic.FileIO.FieldType.Delimited
+            parser.SetDelimiters(",")
+            parser.HasFieldsEnclosedInQuotes = True
+            parser.TrimWhiteSpace = False
+            Return parser.ReadFields()
+        End Using
     End Function
 
     Private Sub btnBudget_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBudget.Click
