@@ -70,7 +70,7 @@ Partial Public Class DlgImportFile
                 tsbBudget.Visible = True
                 dgvResource.Columns(ColBudget.Name).Visible = True
 
-                tsbBudget.Visible = True
+                tsbLocation.Visible = True
                 dgvResource.Columns(ColUnitNAME.Name).Visible = True
                 dgvResource.Columns(ColLocation.Name).Visible = True
 
@@ -85,6 +85,7 @@ Partial Public Class DlgImportFile
             lInfo.Text = strlInfo
             tsbBrowse.Enabled = True
         End If
+        dlg.Dispose()
     End Sub
 
     Private Sub tsbBrowse_Click(sender As Object, e As EventArgs) Handles tsbBrowse.Click
@@ -128,6 +129,7 @@ Partial Public Class DlgImportFile
             GrobleName = dlg.SelectLanguage
             ProcessData(2)
         End If
+        dlg.Dispose()
 
     End Sub
 
@@ -181,6 +183,7 @@ Partial Public Class DlgImportFile
             GrobleName = dlg.SelectLocation
             ProcessData(3)
         End If
+        dlg.Dispose()
 
     End Sub
 
@@ -224,6 +227,7 @@ Partial Public Class DlgImportFile
             GrobleName = String.Format("{0}|{1}", dlg.BudgetNAME, dlg.UnitName)
             ProcessData(4)
         End If
+        dlg.Dispose()
 
     End Sub
 
@@ -290,7 +294,7 @@ Partial Public Class DlgImportFile
             dtRecord.Columns.Add("DUPDATA", GetType(String))
             dtRecord.Columns.Add("MarkColWarning", GetType(String))
             dtRecord.Columns.Add("VENDORID", GetType(String))
-            Dim PrimaryKeys(1) As DataColumn
+            Dim PrimaryKeys(0) As DataColumn
             ' ACQCODE is the row key. RecheckNess matches grid rows to table rows by this same
             ' value.
             PrimaryKeys(0) = dtRecord.Columns("ACQCODE")
@@ -359,6 +363,12 @@ Partial Public Class DlgImportFile
         End Try
     End Function
 
+    Private Shared Function CopyResourceBitmap(ByVal src As Bitmap) As Bitmap
+        Using src
+            Return New Bitmap(src)
+        End Using
+    End Function
+
     '----------------Diaplay Data----------------------------------
     Private Sub ProcessDataResource(ByVal dbtDup As DataTable)
         '*------------------------------------------------------------*'
@@ -381,6 +391,12 @@ Partial Public Class DlgImportFile
         Dim value6 As String = ""
         Dim IndexRowOfdgv As Integer = 0
         '*------------------------------------------------------------*'
+        For Each oldRow As DataGridViewRow In dgvResource.Rows
+            For Each oldCell As DataGridViewCell In oldRow.Cells
+                Dim oldImage As Image = TryCast(oldCell.Value, Image)
+                If oldImage IsNot Nothing Then oldImage.Dispose()
+            Next
+        Next
         dgvResource.Rows.Clear()
         '*------------------------------------------------------------*'
         Dim totalCntInFile As Integer = dbtDup.Rows.Count
@@ -414,24 +430,24 @@ Partial Public Class DlgImportFile
                     value5 = NewRow("MarkColWarning").ToString
 
                     If value1 = "1" Then
-                        OkORNot = New Bitmap(My.Resources.Complete16)
+                        OkORNot = CopyResourceBitmap(My.Resources.Complete16)
                     Else
-                        OkORNot = New Bitmap(My.Resources.NotEntrance16)
+                        OkORNot = CopyResourceBitmap(My.Resources.NotEntrance16)
                     End If
                     If value2 = "1" Then
-                        NoBack = New Bitmap(My.Resources.warning_circle)
+                        NoBack = CopyResourceBitmap(My.Resources.warning_circle)
                     Else
-                        NoBack = New Bitmap(My.Resources.Noback)
+                        NoBack = CopyResourceBitmap(My.Resources.Noback)
                     End If
                     If value3 = "1" Then
-                        warning = New Bitmap(My.Resources.warning_circle)
+                        warning = CopyResourceBitmap(My.Resources.warning_circle)
                     Else
-                        warning = New Bitmap(My.Resources.Noback)
+                        warning = CopyResourceBitmap(My.Resources.Noback)
                     End If
                     If value4 = "1" Then
-                        warning2 = New Bitmap(My.Resources.warning_circle)
+                        warning2 = CopyResourceBitmap(My.Resources.warning_circle)
                     Else
-                        warning2 = New Bitmap(My.Resources.Noback)
+                        warning2 = CopyResourceBitmap(My.Resources.Noback)
                     End If
 
 
