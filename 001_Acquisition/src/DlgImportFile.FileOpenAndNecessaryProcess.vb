@@ -558,6 +558,18 @@ Partial Public Class DlgImportFile
                 If row("Reason").ToString().Length <> 0 Then nflage += "1" Else nflage += "0"
             End If
 
+            If InStr(Fmust, "/Budget/") > 0 Then
+                If row("BudgetID").ToString().Length <> 0 Then nflage += "1" Else nflage += "0"
+            End If
+
+            If InStr(Fmust, "/UnitID/") > 0 Then
+                If row("UnitID").ToString().Length <> 0 Then nflage += "1" Else nflage += "0"
+            End If
+
+            If InStr(Fmust, "/Vendor/") > 0 Then
+                If row("Vendor").ToString().Length <> 0 Then nflage += "1" Else nflage += "0"
+            End If
+
             row("ACQCODE") = String.Format("ACQ{0}", ACQCODEID)
             If InStr(nflage, "0") > 0 Then
                 row("NecFlag") = "0"
@@ -569,6 +581,9 @@ Partial Public Class DlgImportFile
 
             Countline += 1
             rowdb = ""
+            strTitle = ""
+            strAuthor = ""
+            strIsbn = ""
             Dim Flagdup As Boolean = False
             ' The key joins title, author and ISN in that order, using only the fields enabled in
             ' _Duplicate. Single quotes are doubled before matching.
@@ -592,7 +607,7 @@ Partial Public Class DlgImportFile
 
             If InStr(Fdup, "/ISN/") > 0 Then
                 If row("ISN").ToString().Length <> 0 Then
-                    strIsbn = row("ISN").ToString.Replace("-", "''")
+                    strIsbn = row("ISN").ToString.Replace("-", "")
                     rowdb += strIsbn
                 End If
             End If
