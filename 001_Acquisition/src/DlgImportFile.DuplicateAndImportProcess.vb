@@ -101,8 +101,8 @@ Partial Public Class DlgImportFile
                 End If
                 strAllText = strAllText.ToLower.Trim
                 If strAllText <> "" Then
-                    strAllText = acqRecord.RepleceForFilter(strAllText)
-                    strWhereText = String.Format("ACQCODE <> '{0}' AND DUPDATA like '%{1}%' ", r.Item("ACQCODE").ToString, strAllText)
+                    strWhereText = acqRecord.RepleceForFilter(strAllText)
+                    strWhereText = String.Format("ACQCODE <> '{0}' AND DUPDATA like '%{1}%' ", r.Item("ACQCODE").ToString, strWhereText)
                     dvDATAfile = New DataView(dtCheck, strWhereText, "", DataViewRowState.CurrentRows)
                     If dvDATAfile.Count <> 0 Then
                         For Each dataRow As DataRowView In dvDATAfile
@@ -131,7 +131,7 @@ Partial Public Class DlgImportFile
                 strAllText = acqRecord.RepleceForFilter(strAllText)
                 Dim StrWhere As String = String.Format("ACQRECTYPEID = {0} AND DUPDATA like '%{1}%' ", SelectTypeID, strAllText)
                 Dim dvDATAsource As New DataView(dtCheck, StrWhere, "", DataViewRowState.CurrentRows)
-                If tyDup <> "" Then
+                If tyDup <> "" AndAlso strAllText <> "" Then
                     If dvDATAsource.Count <> 0 Then
                         For Each dataRow As DataRowView In dvDATAsource
                             listDupRecordACQRECID.Add(dataRow.Row("ACQRECID").ToString)
@@ -181,7 +181,7 @@ Partial Public Class DlgImportFile
 
             Thread.Sleep(300)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -380,6 +380,10 @@ Partial Public Class DlgImportFile
                 End With
             End If
         Next
+        If e.Cancel Then
+            ImportComplete = False
+            Exit Sub
+        End If
         sqlInsert &= "SELECT * FROM dual"
         If flagForInsert Then
             Try
@@ -395,7 +399,8 @@ Partial Public Class DlgImportFile
                 Thread.Sleep(1000)
                 ImportComplete = True
             Catch ex As Exception
-                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 2, 1) & vbNewLine & Error_, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                ImportComplete = False
+                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 2, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End Try
         Else
             ImportComplete = False
@@ -418,7 +423,7 @@ Partial Public Class DlgImportFile
 
     Private Sub SeeALLTSM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SeeALLTSM.Click
         If ACQRECIDs.Length <> 0 And BIBIDs.Length <> 0 Then
-            DetailDuplicate(FileRECID, ACQRECIDs, BIBIDs)
+            GetReportDup("All")
         Else
             GetReportDup("All")
         End If
