@@ -109,21 +109,21 @@ Partial Public Class DlgImportFile
 
                 If dgvResource.EditMode = DataGridViewEditMode.EditOnEnter Then
 
-                    ' Editmodes is the row padded to two digits followed by the column; row 5,
-                    ' column 12 gives "0512". Mid(Editmodes, 1, 2) reads the row back and
-                    ' Mid(Editmodes, 3, 2) the column.
+                    ' Editmodes is the row padded to two digits followed by the column padded to
+                    ' two digits; row 5, column 12 gives "0512". The last two characters are the
+                    ' column and the characters before them are the row.
                     If rowIndex.ToString.Length = 1 Then
-                        Editmodes = String.Format("0{0}{1}", rowIndex, colIndex)
+                        Editmodes = String.Format("0{0}{1:00}", rowIndex, colIndex)
                     Else
-                        Editmodes = String.Format("{0}{1}", rowIndex, colIndex)
+                        Editmodes = String.Format("{0}{1:00}", rowIndex, colIndex)
                     End If
 
                     Try
                         ' The expiry date is rewritten to the ddmmyyyy form shown in lbNote so it
                         ' can be typed over.
-                        If ColExpireDate.Index.Equals(CInt(Mid(Editmodes, 3, 2))) Then
+                        If ColExpireDate.Index.Equals(CInt(Mid(Editmodes, Editmodes.Length - 1, 2))) Then
                             lbNote.Text = "Ex. 20022563 (ddmmyyyy)"
-                            dgvResource.Rows(Mid(Editmodes, 1, 2)).Cells(ColExpireDate.Name).Value = acqRecord.ReDate(dgvResource.Rows(Mid(Editmodes, 1, 2)).Cells(ColExpireDate.Name).Value.ToString, "Month", Lang, "ddmmyyyy")
+                            dgvResource.Rows(Mid(Editmodes, 1, Editmodes.Length - 2)).Cells(ColExpireDate.Name).Value = acqRecord.ReDate(dgvResource.Rows(Mid(Editmodes, 1, Editmodes.Length - 2)).Cells(ColExpireDate.Name).Value.ToString, "Month", Lang, "ddmmyyyy")
                         End If
                     Catch ex As Exception
 
@@ -172,7 +172,7 @@ Partial Public Class DlgImportFile
 
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, String.Empty, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 
@@ -229,9 +229,9 @@ Partial Public Class DlgImportFile
                 ' dbmodes is built the same way as Editmodes so the two can be compared as
                 ' strings.
                 If e.RowIndex.ToString.Length = 1 Then
-                    dbmodes = String.Format("0{0}{1}", e.RowIndex, e.ColumnIndex)
+                    dbmodes = String.Format("0{0}{1:00}", e.RowIndex, e.ColumnIndex)
                 Else
-                    dbmodes = String.Format("{0}{1}", e.RowIndex, e.ColumnIndex)
+                    dbmodes = String.Format("{0}{1:00}", e.RowIndex, e.ColumnIndex)
                 End If
 
                 If e.RowIndex = -1 Then
@@ -239,7 +239,7 @@ Partial Public Class DlgImportFile
 
                     ' The ACQCODE of the edited row is read first so the matching DataRow can be
                     ' found after the grid leaves edit mode.
-                    tmodes = dgvResource.Rows(Mid(Editmodes, 1, 2)).Cells(ACQCODE.Name).Value.ToString
+                    tmodes = dgvResource.Rows(Mid(Editmodes, 1, Editmodes.Length - 2)).Cells(ACQCODE.Name).Value.ToString
 
                     If Editmodes.Length = 0 Then
                     Else
@@ -251,20 +251,20 @@ Partial Public Class DlgImportFile
                             Try
                                 'Format ราคาก่อนจบการ Edit
                                 'ราคาปก
-                                If ColCoverPrice.Index.Equals(CInt(Mid(Editmodes, 3, 2))) Then
-                                    dgvResource.Rows(Mid(Editmodes, 1, 2)).Cells(ColCoverPrice.Name).Value = Format(CDec(dgvResource.Rows(Mid(Editmodes, 1, 2)).Cells(ColCoverPrice.Name).Value.ToString), "#,##0.00")
+                                If ColCoverPrice.Index.Equals(CInt(Mid(Editmodes, Editmodes.Length - 1, 2))) Then
+                                    dgvResource.Rows(Mid(Editmodes, 1, Editmodes.Length - 2)).Cells(ColCoverPrice.Name).Value = Format(CDec(dgvResource.Rows(Mid(Editmodes, 1, Editmodes.Length - 2)).Cells(ColCoverPrice.Name).Value.ToString), "#,##0.00")
                                 End If
 
                                 'ราคาหลังหักส่วนลด
-                                If ColNetPrice.Index.Equals(CInt(Mid(Editmodes, 3, 2))) Then
-                                    dgvResource.Rows(Mid(Editmodes, 1, 2)).Cells(ColNetPrice.Name).Value = Format(CDec(dgvResource.Rows(Mid(Editmodes, 1, 2)).Cells(ColNetPrice.Name).Value.ToString), "#,##0.00")
+                                If ColNetPrice.Index.Equals(CInt(Mid(Editmodes, Editmodes.Length - 1, 2))) Then
+                                    dgvResource.Rows(Mid(Editmodes, 1, Editmodes.Length - 2)).Cells(ColNetPrice.Name).Value = Format(CDec(dgvResource.Rows(Mid(Editmodes, 1, Editmodes.Length - 2)).Cells(ColNetPrice.Name).Value.ToString), "#,##0.00")
                                 End If
 
                                 'วันที่ หมดอายุ
-                                If ColExpireDate.Index.Equals(CInt(Mid(Editmodes, 3, 2))) Then
+                                If ColExpireDate.Index.Equals(CInt(Mid(Editmodes, Editmodes.Length - 1, 2))) Then
                                     ' The expiry date goes back from the typed ddmmyyyy form to
                                     ' display form through acqRecord.ConDate.
-                                    dgvResource.Rows(Mid(Editmodes, 1, 2)).Cells(ColExpireDate.Name).Value = acqRecord.ConDate(dgvResource.Rows(Mid(Editmodes, 1, 2)).Cells(ColExpireDate.Name).Value.ToString, "Month", Lang, "ddmmyyyy")
+                                    dgvResource.Rows(Mid(Editmodes, 1, Editmodes.Length - 2)).Cells(ColExpireDate.Name).Value = acqRecord.ConDate(dgvResource.Rows(Mid(Editmodes, 1, Editmodes.Length - 2)).Cells(ColExpireDate.Name).Value.ToString, "Month", Lang, "ddmmyyyy")
                                 End If
                             Catch ex As Exception
 
@@ -280,7 +280,7 @@ Partial Public Class DlgImportFile
                             ' row.
                             Dim rowRecord As DataRow = dtRecord.Select(String.Format("ACQCODE = '{0}'", tmodes)).FirstOrDefault
 
-                            With dgvResource.Rows(Mid(Editmodes, 1, 2))
+                            With dgvResource.Rows(Mid(Editmodes, 1, Editmodes.Length - 2))
 
                                 ' Values are stored as strings; an empty cell is stored as DBNull
                                 ' through ckdbnull.
@@ -331,7 +331,11 @@ Partial Public Class DlgImportFile
             End If
 
         Catch ex As Exception
-
+            If dgvResource.ReadOnly AndAlso Editmodes <> "" Then
+                dgvResource.ReadOnly = False
+                ToolStrip1.Enabled = False
+                MessageBox.Show(ex.Message, String.Empty, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            End If
         End Try
 
 
@@ -439,6 +443,7 @@ Partial Public Class DlgImportFile
         ' The cursor is reset whether or not a file was chosen or read.
         Me.Cursor = Cursors.Default
 
+        dte.Dispose()
         Return result
 
     End Function
@@ -495,6 +500,7 @@ Partial Public Class DlgImportFile
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, String.Empty, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return False
         End Try
 
