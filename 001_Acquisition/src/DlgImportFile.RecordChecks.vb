@@ -41,7 +41,8 @@ Partial Public Class DlgImportFile
             If myrow.Cells(Me.ColExpireDate.Name).Value.ToString.Length <> 0 Then
                 Dim expireValue As String = myrow.Cells(Me.ColExpireDate.Name).Value.ToString
                 .EXPIREDATE = expireValue
-
+            Else
+                .EXPIREDATE = ""
             End If
             .ACQRECTYPEID = myrow.Cells(Me.ColSetType.Name).Value.ToString
             .NOTE = ckDGVnull(myrow.Cells(Me.ColNote.Name).Value.ToString)
@@ -173,11 +174,13 @@ Partial Public Class DlgImportFile
             _DupData = _DupData.ToLower.Trim
 
             If _DupData <> "" Then
-                _DupData = acqRecord.RepleceForFilter(_DupData)
+                ' The file's keys drop the ISN's hyphens (GetDupdataRecordFile); the stored
+                ' requests' keys keep them, so only this check drops them.
+                Dim fileDupData As String = acqRecord.RepleceForFilter((_title & _author & _isn.Replace("-", "")).ToLower.Trim)
                 ' LIKE '%key%' matches any other row whose DUPDATA contains this key, not only
                 ' equal keys, so "warandpeace" also hits "warandpeaceleotolstoy". Excluding this
                 ' row's ACQCODE keeps a row from matching itself.
-                Dim filtercheck As String = String.Format("ACQCODE <> '{0}' AND DUPDATA like '%{1}%' ", ACQCODE, _DupData)
+                Dim filtercheck As String = String.Format("ACQCODE <> '{0}' AND DUPDATA like '%{1}%' ", ACQCODE, fileDupData)
                 Dim chk As New DataView(Me.dtRecord, filtercheck, "", DataViewRowState.CurrentRows)
                 If chk.Count <> 0 Then
                     For Each dvw As DataRowView In chk
