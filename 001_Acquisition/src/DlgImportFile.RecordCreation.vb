@@ -7,6 +7,7 @@ Imports System.Windows.Forms.DataGridViewCellStyle
 Imports System.Data.OleDb
 Imports Acquisition.API
 Imports ExcelDataReader
+Imports System.Linq
 
 Partial Public Class DlgImportFile
     Inherits BelsaVik._inheritForm
@@ -106,6 +107,8 @@ Partial Public Class DlgImportFile
                     If dgrRow.Cells("ColExpireDate").Value.ToString.Length <> 0 Then
                         Dim date_timeColEX As String = dgrRow.Cells(ColExpireDate.Name).Value.ToString()
                         .EXPIREDATE = Replace(acqRecord.ReDate(date_timeColEX, "Month", Lang, ""), "'", "''")
+                    Else
+                        .EXPIREDATE = ""
                     End If
 
                     .ACQRECTYPEID = dgrRow.Cells("ColSetType").Value.ToString().Replace("'", "''")
@@ -182,7 +185,9 @@ Partial Public Class DlgImportFile
                     Return RejectList
                 End If
             Catch ex As Exception
-                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 2, 1) & vbNewLine & pStrErrorInfo, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 2, 1) & vbNewLine & pStrErrorInfo & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                RejectList.Clear()
+                Return RejectList
             End Try
 
         Else
@@ -238,13 +243,15 @@ Partial Public Class DlgImportFile
     Private Function RemoveDGVanddtRecord(ByVal Rejectlist As ArrayList) As Boolean
         Try
             For Each rejectCode As String In Rejectlist
-                For Each dr As DataRow In dtRecord.Rows
+                ' Both loops walk a copy, because deleting or removing from the collection being
+                ' walked ends the walk with an error.
+                For Each dr As DataRow In dtRecord.Select()
                     If dr("ACQCODE").ToString() = rejectCode Then
                         dr.Delete()
                     End If
                 Next
                 dtRecord.AcceptChanges()
-                For Each drv As DataGridViewRow In dgvResource.Rows
+                For Each drv As DataGridViewRow In dgvResource.Rows.Cast(Of DataGridViewRow).ToArray()
                     If drv.Cells(ACQCODE.Name).Value.ToString().Equals(rejectCode) Then
                         dgvResource.Rows.RemoveAt(drv.Index)
                     End If
@@ -260,7 +267,10 @@ Partial Public Class DlgImportFile
                 drv.Cells(ColnCount.Name).Value = i
                 i += 1
             Next
+            Return True
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Return False
         End Try
     End Function
 

@@ -55,4 +55,53 @@ Partial Public Class WorklistGiftsThanksTests
         Assert.Contains("Thai Mangroves " & tag, listed)
         form.Close()
     End Sub
+    <Fact>
+    Public Sub A04_ImportedRowsLeaveTheImportListAndTheRestStayToImportLater()
+        Dim tag = Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "acqimport" & tag & ".xlsx")
+        Dim rows = {New Object() {"TITLE", "AUTHOR", "ISN", "UNIT", "NOTE", "Year", "Edition", "Reason", "VENDOR", "EXPIREDATE", "QUANTITY", "COPY", "PRICE", "NET PRICE"},
+                    New Object() {"ป่าโกงกาง " & tag, "สมชาย ใจดี", "9789740000127", "เล่ม", "", "2567", "1", "", "บริษัท ศูนย์หนังสือ จำกัด", "", 1, 1, 250, 200},
+                    New Object() {"Mangrove Birds " & tag, "Somchai Jaidee", "9789740000134", "เล่ม", "", "2567", "1", "", "บริษัท ศูนย์หนังสือ จำกัด", "", 1, 1, 300, 280}}
+        Using book As New OfficeOpenXml.ExcelPackage()
+            Dim sheet = book.Workbook.Worksheets.Add("Books")
+            For r = 0 To rows.Length - 1
+                For c = 0 To rows(r).Length - 1
+                    sheet.Cells(r + 1, c + 1).Value = rows(r)(c)
+                Next
+            Next
+            book.SaveAs(New IO.FileInfo(file))
+        End Using
+        Dim form = Open("FastACQDash")
+        Dim left As List(Of String) = Nothing
+        Dim import = New Dictionary(Of String, Action(Of Form)) From {
+            {"DlgImportFile", Sub(d)
+                                  Session.Raise(d, "tsbType_Click", Nothing, EventArgs.Empty)
+                                  Session.Raise(d, "tsbBrowse_Click", Nothing, EventArgs.Empty)
+                                  Dim grid = Field(Of DataGridView)(d, "dgvResource")
+                                  For Each r As DataGridViewRow In grid.Rows
+                                      r.Cells("ColCheckBox").Value = CStr(r.Cells("ColTitle").Value).StartsWith("ป่า")
+                                  Next
+                                  Session.Raise(d, "tsbBudget_Click", Nothing, EventArgs.Empty)
+                                  Session.Raise(d, "tsbImport_Click", Nothing, EventArgs.Empty)
+                                  left = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("ColTitle").Value)).ToList
+                                  If d.Visible Then d.Close()
+                              End Sub},
+            {"DlgSelectType", Sub(d)
+                                  If Field(Of String)(d, "TypeButton") = "SetType" Then Global.Acquisition.ComboValue.SelectValue(Session.Find(Of ComboBox)(d, "cbbSelected"), 1)
+                                  Session.Raise(d, "btSetType_Click", Nothing, EventArgs.Empty)
+                              End Sub},
+            {"DialogForm", Sub(d)
+                               d.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                               d.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+                           End Sub},
+            {"DlgProcessAnalysis", Sub(d)
+                                   End Sub},
+            {"DlgSelectBudgetUnit", UnitOne}}
+        ' Yes: the rows not ticked stay in the dialog to be imported later; the saved one leaves it.
+        Dim asked = Run("Yes", Sub() Session.Raise(form, "tsImport_Click", Nothing, EventArgs.Empty), import)
+        IO.File.Delete(file)
+        Assert.True(left IsNot Nothing AndAlso left.SequenceEqual({"Mangrove Birds " & tag}), String.Join(" | ", asked))
+        Assert.Equal("1", Scalar("select count(*) from lib_acqrecord where title like :t", New SQLParam(":t", "%" & tag)))
+        form.Close()
+    End Sub
 End Class
