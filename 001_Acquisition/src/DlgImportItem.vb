@@ -40,6 +40,7 @@ Public Class DlgImportItem
     Private countComplete As Integer = 0
     Private countError As Integer = 0
     Private countCancel As Integer = 0
+    Private importCancelled As Boolean = False
     ''' <summary>
     ''' Sheet row of the header in the abort file; data rows are written below it.
     ''' </summary>
@@ -121,10 +122,10 @@ Public Class DlgImportItem
     ''' leaves rDT empty; an extension outside the three cases leaves rDT untouched.
     ''' </summary>
     Private Sub OpenExcel(ByVal fileName As String, ByVal type As String)
+        Dim readConn As OleDb.OleDbConnection = Nothing
         Try
             Dim src As String = ""
             Dim readCMD As OleDb.OleDbCommand
-            Dim readConn As OleDb.OleDbConnection
             Dim readAdapter As OleDb.OleDbDataAdapter
             Select Case type
                 ' Jet reads only .xls; .xlsx needs the ACE provider below.
@@ -159,6 +160,8 @@ Public Class DlgImportItem
 
         Catch ex As Exception
             MessageBox.Show("Can not open file.", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Finally
+            If readConn IsNot Nothing Then readConn.Dispose()
         End Try
 
 
@@ -279,9 +282,16 @@ Public Class DlgImportItem
         ' loaded again as an import.
         osheet.Name = "sheet1"
         Generate_Sheet()
-        obook.SaveAs(FileName2)
+        obook.SaveAs(FileName2, SaveFormat(TypeFile))
         EndImport()
     End Sub
+    Private Function SaveFormat(ByVal ext As String) As telreRen.XlFileFormat
+        Select Case ext
+            Case ".xls" : Return telreRen.XlFileFormat.xlExcel8
+            Case ".csv" : Return telreRen.XlFileFormat.xlCSV
+            Case Else : Return telreRen.XlFileFormat.xlOpenXMLWorkbook
+        End Select
+    End Function
     Public Sub Generate_Sheet()
         osheet.Range("A1").Value = "TITLE"
         osheet.Range("B1").Value = "AUTHOR"
@@ -295,7 +305,7 @@ Public Class DlgImportItem
         osheet.Range("J1").Value = "PUBLISHER"
         ' Rows already counted as complete or error are skipped. eRow starts at 1, the header row,
         ' so the first written row lands on sheet row 2.
-        For i As Integer = CInt(countComplete + countError) + 1 To rowsCount
+        For i As Integer = CInt(countComplete + countError) To rowsCount - 1
             eRow += 1
             writeExcel(eRow, i)
         Next
@@ -355,8 +365,10 @@ Public Class DlgImportItem
     Private Sub btnImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImport.Click
         btnImport.Enabled = False
         btnCancel.Enabled = True
+        importCancelled = False
         Dim _book As New AcqResourceType.Book
         For Each r As DataGridViewRow In dgvResource.Rows
+            If importCancelled Then Exit For
             ' Only checked rows are imported, and this runs on the UI thread. DoEvents below keeps
             ' the grid repainting between rows.
             If CBool(r.Cells("ColCheck").Value) Then
@@ -439,9 +451,15 @@ Public Class DlgImportItem
                 ElseIf _book.PUBLISHERID = "" Then
                     countError += 1
                 Else
-                    ' Every import type goes through Insert_Book here; _type is not consulted on
-                    ' this path.
-                    If objResource.Insert_Book(_book) Then
+                    ' Complimentary and donated items use their own insert; every other type
+                    ' goes through Insert_Book.
+                    Dim inserted As Boolean
+                    Select Case _type
+                        Case ImportType.compliment : inserted = Insert_CMP(_book)
+                        Case ImportType.thanks : inserted = Insert_Thanks(_book)
+                        Case Else : inserted = objResource.Insert_Book(_book)
+                    End Select
+                    If inserted Then
                         countComplete += 1
                     End If
                 End If
@@ -454,6 +472,7 @@ Public Class DlgImportItem
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        importCancelled = True
         ' WorkerSupportsCancellation is set in the designer, so this branch always runs.
         If bgWorker.WorkerSupportsCancellation Then
             ' Cancel the asynchronous operation.  
@@ -960,7 +979,7 @@ Public Class DlgImportItem
             Dim tempRows As String = ""
             For Each row As String In rows
                 Dim dr As DataRow = dt.NewRow
-                tempRows = row.Replace(Convert.ToString(ControlChars.Cr), "")
+                tempRows = row.Replace(Convert.ToString(ControlChars.Cr), "").Replace(Convert.ToString(ControlChars.Lf), "")
                 ' Reading stops at the first blank line; anything after it is dropped.
                 If tempRows = "" Then Exit For
                 dr.ItemArray = tempRows.Split(",")

@@ -1,6 +1,7 @@
 // Stand-in for Excel's Application, Workbooks, Workbook and Sheets (see the .csproj): workbooks
 // are EPPlus packages in memory. Opening reads .xlsx with EPPlus and .xls/.csv with ExcelDataReader;
-// saving writes .csv as text (the active sheet, UTF-8) and any other name in the .xlsx format.
+// saving writes .csv (or FileFormat xlCSV) as text (the active sheet, UTF-8) and anything else in the
+// .xlsx format, xlExcel8 included: ExcelDataReader reads a workbook by its content, not its name.
 using System;
 using System.Collections.Generic;
 using System.IO;
@@ -132,10 +133,10 @@ namespace Microsoft.Office.Interop.Excel
             }
         }
 
-        public void SaveAs(object Filename)
+        public void SaveAs(object Filename, object FileFormat = null)
         {
             string path = Convert.ToString(Filename);
-            if (Path.GetExtension(path).ToLowerInvariant() == ".csv")
+            if (FileFormat is XlFileFormat ? (XlFileFormat)FileFormat == XlFileFormat.xlCSV : Path.GetExtension(path).ToLowerInvariant() == ".csv")
                 File.WriteAllText(path, ((Worksheet)ActiveSheet).ToCsv(), new System.Text.UTF8Encoding(true));
             else
             {
@@ -157,6 +158,13 @@ namespace Microsoft.Office.Interop.Excel
             if (save && FullName != null) SaveAs(FullName);
             _app.Workbooks.Remove(this);
         }
+    }
+
+    public enum XlFileFormat
+    {
+        xlCSV = 6,
+        xlOpenXMLWorkbook = 51,
+        xlExcel8 = 56
     }
 
     public class Sheets : IEnumerable<Worksheet>

@@ -157,6 +157,29 @@ Public Class WorklistGiftsThanksTests
         form.Close()
     End Sub
     <Fact>
+    Public Sub A16_GiftsImportedFromACsvWaitAsGifts()
+        Dim tag = Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "gifts" & tag & ".csv")
+        IO.File.WriteAllText(file, "TITLE,AUTHOR,ISN,EDITION,YEAR,UNIT,QUANTITY,PRICE,NET PRICE,PUBLISHER,NOTE" & vbCrLf &
+                             "Isan Folk Songs " & tag & ",Somsri Rakan,9789740000141,1,2567,1,2,100,100,Isan Press,", Text.Encoding.GetEncoding(874))
+        Dim form = Open("Node41")
+        Dim list = Field(Of TabPage)(form, "TabPage5").Controls(0)
+        Dim import = New Dictionary(Of String, Action(Of Form)) From {
+            {"DlgImportItem", Sub(d)
+                                  Session.Raise(d, "btnOpen_Click", Nothing, EventArgs.Empty)
+                                  Session.Raise(d, "btnImport_Click", Nothing, EventArgs.Empty)
+                              End Sub},
+            {"DialogForm", Sub(d)
+                               d.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                               d.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+                           End Sub}}
+        Dim asked = Run("OK", Sub() Session.Raise(list, "tsbImport_Click", Nothing, EventArgs.Empty), import)
+        IO.File.Delete(file)
+        ' The imported title is a gift (type 1) waiting for its request, not a purchase request.
+        Assert.True(Scalar("select count(*) from lib_acqcmpresource where sgtitle = :t and sgtype = 1", New SQLParam(":t", "Isan Folk Songs " & tag)) = "1", String.Join(" | ", asked))
+        form.Close()
+    End Sub
+    <Fact>
     Public Sub A17_ThankYouLetterWrittenForTwoGiftsOfADonor()
         Dim form = Open("Node42")
         Dim list = Field(Of TabPage)(form, "TabPage5").Controls(0)
