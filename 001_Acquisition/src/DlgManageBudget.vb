@@ -107,7 +107,7 @@ Public Class DlgManageBudget
                                 '{4}',
                                 '{5}',
                                 '{6}'
-                            )",
+                            ) RETURNING budgetid INTO :newid",
                                 SqlText(Dbudget.BUDGETCODE),
                                 SqlText(Dbudget.BUDGETNAME),
                                 Dbudget.OPENDATE,
@@ -118,12 +118,16 @@ Public Class DlgManageBudget
                                 )
 
                     cmd.CommandText = SQL
+                    Dim pNewId As New OracleParameter("newid", OracleDbType.Decimal, ParameterDirection.Output)
+                    cmd.Parameters.Add(pNewId)
                     cmd.ExecuteNonQuery()
+                    Dim newId As String = pNewId.Value.ToString
+                    cmd.Parameters.Clear()
 
                     ' The new id is read inside the same transaction, and BUDGETID must be set
                     ' before BudgetTran runs because the history insert takes BUDGETID from this
                     ' property.
-                    SQL = "select max(budgetid) as BUDGETID from lib_acqrecbudget"
+                    SQL = "select budgetid as BUDGETID from lib_acqrecbudget where budgetid = " & newId
                     cmd.CommandText = SQL
                     rs = cmd.ExecuteReader()
                     If rs.HasRows Then
@@ -131,6 +135,7 @@ Public Class DlgManageBudget
                         Dbudget.BUDGETID = CInt(rs.Item("BUDGETID").ToString)
                         BUDGETID = rs.Item("BUDGETID").ToString
                     End If
+                    rs.Close()
                     ' An added record has no earlier data, so databefore is empty.
                     SQL = BudgetTran(1, "", DB)
                     cmd.CommandText = SQL
