@@ -83,8 +83,8 @@ Public Class DlgManageSourceUnit
             tbxACTUAL.Text = Format(acqrecord.CStoDec(Actual) + acqrecord.CStoDec(amount), "#,##0.00")
             tbxAVAILABLE.Text = Format(acqrecord.CStoDec(AvaAmount) + acqrecord.CStoDec(amount), "#,##0.00")
             If FromFlag = 2 Then
-                ' Only a deduction can disable Save, and only when the estimated balance would go
-                ' below zero. An addition never changes the button.
+                ' Only a deduction can disable Save, when the estimated balance would go below
+                ' zero or the amount does not parse. An addition never changes the button.
                 If (acqrecord.CStoDec(AvaAmount) + acqrecord.CStoDec(amount)) < 0 Then
                     btnSave.Enabled = False
                 Else
@@ -92,6 +92,9 @@ Public Class DlgManageSourceUnit
                 End If
             End If
         Catch ex As Exception
+            If FromFlag = 2 Then
+                btnSave.Enabled = False
+            End If
 
         End Try
 
