@@ -61,6 +61,9 @@ Public Class DlgManageTransferUnit
                 ' the last edit.
                 If acqrecord.ProcessTransferReceive(UnitTrans, Cost, AvaAmounttrans, Cost, Actualretrans, tbxTransNote.Text.Trim, UnitReceive, Mid(Cost, 2, Cost.Length), AvaAmountReceive, Mid(Cost, 2, Cost.Length), ActualreReceive, tbxReceNote.Text.Trim) Then
 
+                Else
+                    MessageBox.Show("transfer failed")
+                    Exit Sub
                 End If
             Else
                 cbbReceive.Focus()
@@ -69,6 +72,7 @@ Public Class DlgManageTransferUnit
             End If
             DialogResult = DialogResult.Yes
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         Finally
             btConfirm.Enabled = True
         End Try
@@ -174,7 +178,7 @@ Public Class DlgManageTransferUnit
                     _AvaAmountReceive = "0.00"
                     _ActualreReceive = "0.00"
                 Else
-                    With dt(0)
+                    With dt.Rows(0)
                         If .Item("AVAILABLEAMOUNT").ToString.Length = 0 Then
                             _AvaAmountReceive = "0.00"
                         Else
@@ -194,7 +198,9 @@ Public Class DlgManageTransferUnit
                 tbxCost.Enabled = False
             End If
         Catch ex As Exception
-
+            tbxCost.Enabled = False
+            btConfirm.Enabled = False
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
