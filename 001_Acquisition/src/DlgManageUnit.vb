@@ -96,7 +96,7 @@ Public Class DlgManageUnit
             End With
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 
@@ -151,6 +151,7 @@ Public Class DlgManageUnit
                 If tbxUnitName.Text.ToString = NodeAfter.Text.ToString Then Exit Sub
                 Dim ans As DialogResult = MessageBox.Show("ยังไม่ได้บันทึก Unit ต้องการบันทึกหรือไม่", "", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Warning)
                 If ans = Windows.Forms.DialogResult.Yes Then
+                    Call tbsSaveUnit_Click(sender, EventArgs.Empty)
                     cancel = False
                 ElseIf ans = Windows.Forms.DialogResult.Cancel Then
                     e.Cancel = True
@@ -183,7 +184,9 @@ Public Class DlgManageUnit
             Me.tbxACTUAL.Text = Format(0, "#,##0.00")
             Me.tbxUnitCode.Text = ""
             Me.ckUnitState.Checked = False
+            RemoveHandler cbbLock.SelectedIndexChanged, AddressOf cbbLock_SelectedIndexChanged
             Me.cbbLock.SelectedIndex = 0
+            AddHandler cbbLock.SelectedIndexChanged, AddressOf cbbLock_SelectedIndexChanged
             Me.icoLock.Image = My.Resources.Resources.Unlock32
             cbbLock.Enabled = False
         End If
@@ -214,7 +217,7 @@ Public Class DlgManageUnit
         Dim drr = dtt(0)
         tbxUnitCode.Text = drr.Item("UNITCODE").ToString
         tbxUnitName.Text = drr.Item("UNITNAME").ToString
-        tbxBudgetName.Text = drr.Item("BUDGETCODE").ToString
+        tbxBudgetName.Text = BUDGETName
         If drr.Item("UNITSTATUS").ToString = "1" Then ' status On is 1
             ckUnitState.Checked = False
         Else
@@ -281,9 +284,10 @@ Public Class DlgManageUnit
         Dim node As TreeNode = NodeUnit.SelectedNode
         Dim StrUnitcode As String = ""
         Dim StrUnitname As String = ""
+        Dim saved As Boolean = False
         Try
             StrUnitcode = tbxUnitCode.Text.Trim
-            StrUnitname = tbxUnitName.Text.Replace("'", "''").Trim
+            StrUnitname = tbxUnitName.Text.Trim
             If StrUnitcode.Length = 0 Then
                 tbxUnitCode.Focus()
                 Exit Sub
@@ -299,7 +303,8 @@ Public Class DlgManageUnit
                     R = "1"
                 End If
                 If acqrecord.UpdateUnit(StrUnitcode, StrUnitname, R, node.Tag.ToString) Then
-                    node.Text = StrUnitname
+                    node.Text = tbxUnitName.Text.Trim
+                    saved = True
                     If R = "1" Then
                         node.ImageIndex = 2
                         node.SelectedImageIndex = 2
@@ -315,6 +320,7 @@ Public Class DlgManageUnit
                         If ckUnitState.Checked Then
                             strID = acqrecord.InsertUnit(StrUnitcode, StrUnitname, node.Parent.Tag.ToString, "0", BUDGETID) 'insert child Unit
                             If strID.Length <> 0 Then
+                                saved = True
                                 node.Tag = strID
                                 node.Text = StrUnitname
                                 node.ImageIndex = 1
@@ -323,6 +329,7 @@ Public Class DlgManageUnit
                         Else
                             strID = acqrecord.InsertUnit(StrUnitcode, StrUnitname, node.Parent.Tag.ToString, "1", BUDGETID) 'insert child Unit
                             If strID.Length <> 0 Then
+                                saved = True
                                 node.Tag = strID
                                 node.Text = StrUnitname
                                 node.ImageIndex = 2
@@ -345,21 +352,24 @@ Public Class DlgManageUnit
                         node.ImageIndex = 2
                         node.SelectedImageIndex = 2
                     End If
-                    strID = acqrecord.InsertUnit(tbxUnitCode.Text, tbxUnitName.Text, "", R, BUDGETID) 'insert parent Unit
+                    strID = acqrecord.InsertUnit(StrUnitcode, StrUnitname, "", R, BUDGETID) 'insert parent Unit
                     If strID.Length <> 0 Then
+                        saved = True
                         node.Tag = strID
                         node.Text = tbxUnitName.Text
                     End If
                 End If
 
             End If
-            MessageBox.Show(getMessage("บันทึกข้อมูลเรียบร้อย"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            cbbLock.Enabled = True
-            ABS.Enabled = True
-            CBS.Enabled = True
+            If saved Then
+                MessageBox.Show(getMessage("บันทึกข้อมูลเรียบร้อย"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                cbbLock.Enabled = True
+                ABS.Enabled = True
+                CBS.Enabled = True
+            End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 
@@ -381,7 +391,7 @@ Public Class DlgManageUnit
             Exit Sub
         End If
 
-        If (intKeyChar >= 101 AndAlso intKeyChar <= 132) Then
+        If (intKeyChar >= 101 AndAlso intKeyChar <= 122) Then
             Exit Sub
         End If
         ' Allow letters A-Z, a-z.
@@ -439,6 +449,7 @@ Public Class DlgManageUnit
                     MessageBox.Show(getMessage("บันทึกข้อมูลเรียบร้อย"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Catch ex As Exception
                     tras.Rollback()
+                    MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Finally
                     dtpowerLog.CloseConn(Nothing)
                 End Try
@@ -450,7 +461,13 @@ Public Class DlgManageUnit
     Private Sub CBS_Click(sender As Object, e As EventArgs) Handles CBS.Click ' Cut budget Source
         Dim node As TreeNode = NodeUnit.SelectedNode
         Dim strUnitID As String = node.Tag.ToString
+        Dim strLock As String = acqrecord.GetLockUnit(strUnitID) 'check lock
+        If strLock = "1" Then
+            MessageBox.Show("unit locked, you cannot make a transaction")
+            Exit Sub
+        End If
         acqrecord.LockUnit(strUnitID, "1")
+        Try
         Dim dtTransLast As DataTable = acqrecord.GetTransecLast(strUnitID)
         Dim Avai As String = ""
         Dim actual As String = ""
@@ -487,12 +504,15 @@ Public Class DlgManageUnit
                     MessageBox.Show(getMessage("บันทึกข้อมูลเรียบร้อย"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Catch ex As Exception
                     tras.Rollback()
+                    MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Finally
                     dtpowerLog.CloseConn(Nothing)
                 End Try
             End If
         End If
+        Finally
         acqrecord.LockUnit(node.Tag.ToString, LockUnitStateBefore)
+        End Try
         Call GetDetailUnit(node.Tag.ToString)
     End Sub
 

@@ -463,6 +463,27 @@ Public Class AcqJobTests
     End Sub
 
     <Fact>
+    Public Sub A07_UnitRenamedWithAnApostropheSavedAsTyped()
+        Dim form = Open("SetBudgetPolicy")
+        Dim grid = Field(Of DataGridView)(form, "DgvBudget")
+        Dim row = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ColBudgetID").Value) = "1").Index
+        Session.Raise(form, "DgvBudget_CellClick", grid, New DataGridViewCellEventArgs(11, row))
+        Dim dlg = Application.OpenForms.OfType(Of Global.Acquisition.DlgManageUnit).Last
+        Try
+            Dim tree = Field(Of TreeView)(dlg, "NodeUnit")
+            tree.SelectedNode = tree.Nodes(0).Nodes(0)
+            Field(Of TextBox)(dlg, "tbxUnitName").Text = "Children's Books"
+            Dim asked = Run("OK", Sub() Session.Raise(dlg, "tbsSaveUnit_Click", Nothing, EventArgs.Empty))
+            Assert.True(Scalar("select unitname from lib_acqrecunit where unitid = 2") = "Children's Books", String.Join(" | ", asked))
+            Assert.Equal("Children's Books", tree.SelectedNode.Text)
+        Finally
+            dlg.Close()
+            form.Close()
+            db.Execute("update lib_acqrecunit set unitname = :n where unitid = 2", New SQLParam(":n", "คณะวิทยาศาสตร์"))
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub A09_ProcessStatusActivatedTakesTheNextOrder()
         Dim form = Open("SetProcessPolicy")
         Dim grid = Session.Find(Of DataGridView)(form, "dgvNonActive")
