@@ -70,17 +70,17 @@ Public Class DlgMarc21
             Next
         Else
             For Each acq As String In itemword
-                ' This is a substring match, and only the first matching row is read. The ITEM
-                ' lookup below matches the whole name.
-                FilterExpression = String.Format(" acqfield LIKE '%{0}%'", acq)
+                ' This matches the whole name, as the ITEM lookup below does, and only the first
+                ' matching row is read.
+                FilterExpression = String.Format(" acqfield LIKE '{0}'", acq)
                 dv = New DataView(tagdata, FilterExpression, "", DataViewRowState.CurrentRows)
                 dtbib = dv.ToTable
                 If dtbib.Rows.Count <> 0 Then
                     Dim MergeFlag As Boolean
-                    ' Only "0" means not merged. Any other value, including an empty one, is shown
-                    ' as merged.
+                    ' Only "0" or "False" means not merged. Any other value, including an empty
+                    ' one, is shown as merged.
                     Select Case dtbib(0)("mergeflag").ToString
-                        Case "0"
+                        Case "0", CStr(False)
                             MergeFlag = False
                         Case Else
                             MergeFlag = True
