@@ -52,7 +52,7 @@ Public Class DlgMarcfieldSelect
         ' Subfields load only for exactly three numeric characters; anything else empties the
         ' grid.
         If txtTagID.Text.Trim.Length = 3 AndAlso IsNumeric(txtTagID.Text) Then
-            getSubfield(txtTagID.Text)
+            getSubfield(txtTagID.Text.Trim)
         Else
             dgvSubfield.Rows.Clear()
         End If
