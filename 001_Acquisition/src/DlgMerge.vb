@@ -161,6 +161,7 @@ line_exit:
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         Dim StrCheckRepeat As String
+        Dim totalOrder As Integer = 0
 
         For i As Integer = 0 To dgvEditMerge.RowCount - 1
 
@@ -170,9 +171,10 @@ line_exit:
                 Exit Sub
             End If
 
-            ' Each row is compared alone with the total of all loaded quantities. For example,
-            ' loaded quantities 3 and 2 give sumQty 5, so each row may hold up to 5.
-            If CInt(dgvEditMerge.Rows(i).Cells("ColQTYORDER").Value.ToString()) > sumQty Then
+            ' The running total of all rows so far is compared with the total of all loaded
+            ' quantities. For example, loaded quantities 3 and 2 give sumQty 5, so all rows together may hold up to 5.
+            totalOrder += CInt(dgvEditMerge.Rows(i).Cells("ColQTYORDER").Value.ToString())
+            If totalOrder > sumQty Then
                 MessageBox.Show(getMessage("รายการที่ ") + dgvEditMerge.Rows(i).Cells("ColNO2").Value.ToString() + getMessage("จำนวนที่จัดสรรต้องไม่เกินจำนวนที่เสนอซื้อ"),
                                 "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
@@ -208,6 +210,8 @@ line_exit:
                 ' One history id is taken inside the transaction and shared by every merged
                 ' suggestion, so all their history rows and mergeid values group under it. An
                 ' empty table gives 1.
+                cmd.CommandText = "LOCK TABLE lib_acqmergehistory IN EXCLUSIVE MODE"
+                cmd.ExecuteNonQuery()
                 strSQL = "SELECT nvl(max(id),0)+1 as id FROM lib_acqmergehistory"
                 cmd.CommandText = strSQL
                 Dim dr As OracleDataReader = cmd.ExecuteReader()
