@@ -88,6 +88,7 @@ Public Class DlgMessageDup
         If dupform.SetMerge Then
             BIBMASTER = dupform.BIBMASTER
         End If
+        dupform.Dispose()
 
     End Sub
 
