@@ -156,9 +156,8 @@ Public Class DlgNotAcq
 
                         objDB.Execute(strSQL)
 
-                        objResource.UpdateAcqItemStatus(ACQITEMID, 16) ' เปลี่ยนสถานะเป็นไม่จัดซื้อ
-
                         If objDB.GetError = "" Then
+                            objResource.UpdateAcqItemStatus(ACQITEMID, 16) ' เปลี่ยนสถานะเป็นไม่จัดซื้อ
                             MessageBox.Show(getMessage("บันทึกข้อมูลเรียบร้อยแล้ว"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                             Me.DialogResult = Windows.Forms.DialogResult.OK
                             Me.Close()
