@@ -125,7 +125,7 @@ Public Class DlgPOAcqAddExamin
         Try
             Dim _ID As String = ""
             If LocalSettings.Default.SysCulture.ToString = "en" Then
-                strSQL = "select positionid from lib_acqposition where POSITIONNAMEENG = :posname"
+                strSQL = "select positionid from lib_acqposition where nvl(POSITIONNAMEENG,POSITIONNAMETHAI) = :posname"
             Else
                 strSQL = "select positionid from lib_acqposition where POSITIONNAMETHAI = :posname"
             End If
@@ -142,6 +142,7 @@ Public Class DlgPOAcqAddExamin
             Return _ID
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 4, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Throw
         End Try
     End Function
     Private Function Del_Examine(ByVal officerid As String) As Boolean
@@ -186,21 +187,22 @@ Public Class DlgPOAcqAddExamin
                     Else
                         _DefaultFlag = "0"
                     End If
+                    If _DefaultFlag = "1" Then
+                        comm.CommandText = "update lib_acqexaminteam set DEFAULTFLAG=0 where DEFAULTFLAG=1"
+                        comm.ExecuteNonQuery()
+                    End If
                     strSQL = "insert into lib_acqexaminteam(EXCTEAMDESC,DEFAULTFLAG,USEFLAG) values("
                     strSQL &= "'" & objClass.ReTextToInsert(txtTeam.Text) & "'"
                     strSQL &= "," & _DefaultFlag & ""
-                    strSQL &= "," & _UseFlag & ")"
+                    strSQL &= "," & _UseFlag & ") returning EXCTEAMID into :exid"
                     comm.CommandText = strSQL
+                    Dim pExid As New Oracle.ManagedDataAccess.Client.OracleParameter("exid", Oracle.ManagedDataAccess.Client.OracleDbType.Decimal)
+                    pExid.Direction = ParameterDirection.Output
+                    comm.Parameters.Clear()
+                    comm.Parameters.Add(pExid)
                     comm.ExecuteNonQuery()
-                    strSQL = "select max(EXCTEAMID) as EXCTEAMID from lib_acqexaminteam"
-                    Dim _exid As String = ""
-                    comm.CommandText = strSQL
-                    rs = comm.ExecuteReader
-                    If rs.HasRows Then
-                        rs.Read()
-                        _exid = (rs("EXCTEAMID")).ToString
-                    End If
-                    rs.Close()
+                    Dim _exid As String = pExid.Value.ToString
+                    comm.Parameters.Clear()
                     For Each row As DataGridViewRow In dgvExamineInTeam.Rows
                         Dim _memberid As String = row.Cells("Colmemberid").Value.ToString
                         Dim _positionid As String = Get_PositionID(row.Cells("ColPosition").Value.ToString, comm)
@@ -305,16 +307,13 @@ Public Class DlgPOAcqAddExamin
     Private Sub dgvExamineInTeam_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvExamineInTeam.CellContentClick
         If e.ColumnIndex = 4 Then
             If MessageBox.Show(getMessage("ต้องการลบ รายการนี้หรือไม่"), "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                If Del_Examine(OfficerID) Then
-                    Call Load_ExaminInTeam()
-                Else
-                    dgvExamineInTeam.Rows.RemoveAt(e.RowIndex)
-                End If
+                dgvExamineInTeam.Rows.RemoveAt(e.RowIndex)
 
             End If
         End If
     End Sub
     Private Sub btnAddPatron_Click(sender As System.Object, e As System.EventArgs) Handles btnAddPatron.Click
+        UserID = ""
         If IO.File.Exists(My.Application.Info.DirectoryPath & "\Patron\Patron.exe") Then
             'นี่เป็นการโหลด Project Patron
             Dim asm As Reflection.Assembly = Reflection.Assembly.LoadFrom(My.Application.Info.DirectoryPath & "\Patron\Patron.exe")
