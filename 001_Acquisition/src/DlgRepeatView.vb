@@ -18,10 +18,9 @@ Public Class DlgRepeatView
     Try
       If LocalSettings.Default.SysCulture.ToString = "en" Then
         strSQL = "select b.bibid,count(it.itemid) as hit ,b.title as itemlist ,l.LOCATIONNAMEENG as locationname"
-        strSQL += " from lib_bibinfo b,lib_bibisbn i,lib_item it,lib_location l"
+        strSQL += " from lib_bibinfo b,lib_item it,lib_location l"
         strSQL += " where nvl(b.title, ' ') like '%" & Replace(title, "'", "''") & "%'"
         strSQL += " and (b.BIBSTATUSID <> 0 and b.BIBSTATUSID <> 2)"
-        strSQL += " and b.bibid=i.bibid"
         strSQL += " and b.bibid=it.bibid"
         strSQL += " and it.itemstatusid<>200"
         strSQL += " and it.locationid=l.locationid"
@@ -29,10 +28,9 @@ Public Class DlgRepeatView
         strSQL += " order by  b.title,l.LOCATIONNAMEENG"
       Else
         strSQL = "select b.bibid,count(it.itemid) as hit ,b.title as itemlist ,l.LOCATIONNAMETHAI as locationname"
-        strSQL += " from lib_bibinfo b,lib_bibisbn i,lib_item it,lib_location l"
+        strSQL += " from lib_bibinfo b,lib_item it,lib_location l"
         strSQL += " where nvl(b.title, ' ') like '%" & Replace(title, "'", "''") & "%'"
         strSQL += " and (b.BIBSTATUSID <> 0 and b.BIBSTATUSID <> 2)"
-        strSQL += " and b.bibid=i.bibid"
         strSQL += " and b.bibid=it.bibid"
         strSQL += " and it.itemstatusid<>200"
         strSQL += " and it.locationid=l.locationid"
