@@ -169,8 +169,8 @@ Public Class DlgSearchBudget
 
 
             ElseIf state = 3 Then
-                filters = String.Format("unitname Like '%{0}%'", tbxValue.Text)
-                filters = acqRecord.RepleceForFilter(filters)
+                Dim value As String = acqRecord.RepleceForFilter(tbxValue.Text)
+                filters = String.Format("unitname Like '%{0}%'", value)
                 dv = New DataView(dtbudgetUnit, filters, "", DataViewRowState.CurrentRows)
                 dt = dv.ToTable
                 DgvData.Rows.Clear()
