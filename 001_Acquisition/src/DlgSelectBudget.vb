@@ -450,7 +450,9 @@ Public Class DlgSelectBudget
         Using g As Graphics = Graphics.FromImage(img)
             ' FromHtml throws on an unreadable colour; the Catch in Load_budgetColorSetting shows
             ' it.
-            g.FillEllipse(New SolidBrush(ColorTranslator.FromHtml(_color)), 0, 0, img.Width, img.Height)
+            Using brush As New SolidBrush(ColorTranslator.FromHtml(_color))
+                g.FillEllipse(brush, 0, 0, img.Width, img.Height)
+            End Using
             If index < imgIcon.Images.Count Then
                 imgIcon.Images(index) = img
             Else
@@ -539,13 +541,14 @@ Public Class DlgSelectBudget
         Dim tvNodes As TreeNodeCollection = trvBudget.Nodes
         ' loop through all root nodes
         For Each tNode As TreeNode In tvNodes
+            tNode.BackColor = Color.White
             ClearRecursive(tNode)
         Next tNode
 
     End Sub
 
     ''' <summary>
-    ''' Resets only descendants of the node passed in; root nodes keep their BackColor.
+    ''' Resets only descendants of the node passed in; ClearBackColor resets the root nodes.
     ''' </summary>
     Private Sub ClearRecursive(ByVal treeNode As TreeNode)
         For Each cNode As TreeNode In treeNode.Nodes
