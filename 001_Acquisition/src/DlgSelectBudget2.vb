@@ -39,9 +39,9 @@ Public Class DlgSelectBudget2
         cmbSearch.SelectedIndex = 0
         _isView = isView
 
-        ' The texts are built first and then passed through getMessage for the current culture.
-        lblYear.Text = getMessage(String.Format("ปีงบประมาณ {0}", sYear))
-        lblStatus.Text = getMessage(String.Format("สถานะงบประมาณ {0}", getBudgetStatus(sYear)))
+        ' The texts are looked up through getMessage for the current culture and then filled in.
+        lblYear.Text = getMessage("ปีงบประมาณ {0}", sYear)
+        lblStatus.Text = getMessage("สถานะงบประมาณ {0}", getBudgetStatus(sYear))
 
         ' Load_tree runs last so the labels are already set when the tree first selects a node.
         Load_tree(year)
@@ -567,6 +567,9 @@ Public Class DlgSelectBudget2
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         If Not _isView Then
+            If tgvBudget.CurrentNode Is Nothing Then
+                Return
+            End If
             ' Cell 2 is the balance and cell 3 the pending balance. Either one at zero blocks the
             ' choice. View mode skips the check.
             If CDbl(tgvBudget.CurrentNode.Cells(2).Value.ToString) = 0 OrElse CDbl(tgvBudget.CurrentRow.Cells(3).Value.ToString) = 0 Then
@@ -587,7 +590,13 @@ Public Class DlgSelectBudget2
 
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         ' Index 0 reloads the full list from the database and ignores the text. Indexes 1 and 2
-        ' filter displayDT, which an earlier LoadBudget must have filled.
+        ' filter displayDT, which LoadBudget fills first if it has not run yet.
+        If cmbSearch.SelectedIndex <> 0 AndAlso displayDT Is Nothing Then
+            LoadBudget()
+            If displayDT Is Nothing Then
+                Exit Sub
+            End If
+        End If
         Select Case cmbSearch.SelectedIndex
             Case 0
 
@@ -614,6 +623,12 @@ Public Class DlgSelectBudget2
         'Select case on the keyvalue
         Select Case e.KeyCode
             Case Keys.Enter
+                If cmbSearch.SelectedIndex <> 0 AndAlso displayDT Is Nothing Then
+                    LoadBudget()
+                    If displayDT Is Nothing Then
+                        Exit Sub
+                    End If
+                End If
                 Cursor = Cursors.WaitCursor
 
                 ' Enter runs the same search as the search button, with a wait cursor around it.
@@ -641,6 +656,9 @@ Public Class DlgSelectBudget2
 
     Private Sub tgvBudget_CellDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles tgvBudget.CellDoubleClick
         If Not _isView Then
+            If tgvBudget.CurrentNode Is Nothing Then
+                Return
+            End If
             ' Same rule as the OK button: zero balance or zero pending balance blocks the choice
             ' unless in view mode.
             If CDbl(tgvBudget.CurrentNode.Cells(2).Value.ToString) = 0 OrElse CDbl(tgvBudget.CurrentRow.Cells(3).Value.ToString) = 0 Then
