@@ -23,8 +23,8 @@ Public Class DlgSelectType
     Private Sub btSetType_Click(sender As Object, e As EventArgs) Handles btSetType.Click
         Select Case _TypeButton
             Case "SetType"
-                ' If dbType has no rows, SelectedValue is Nothing and ToString throws.
-                Dim iValue = cbbSelected.SelectedValue.ToString
+                ' If dbType has no rows, SelectedValue is Nothing and is read as "-1".
+                Dim iValue = If(cbbSelected.SelectedValue, "-1").ToString
                 ' A "-1" value leaves the earlier ID and name untouched, yet the dialog still
                 ' returns OK, so callers check the property rather than the result.
                 If iValue = "-1" Then Exit Select
@@ -33,25 +33,26 @@ Public Class DlgSelectType
             Case "SetSheet"
                 ' Sheet mode has no "-1" check, and value and display are both NameTable, so only
                 ' the name comes back.
+                If cbbSelected.SelectedValue Is Nothing Then Exit Select
                 SeleteTypeButton = cbbSelected.SelectedValue.ToString
 
             Case "SetLanguage"
-                Dim iValue = cbbSelected.SelectedValue.ToString
+                Dim iValue = If(cbbSelected.SelectedValue, "-1").ToString
                 If iValue = "-1" Then Exit Select
                 SelectLangCode = iValue
                 SelectLanguage = cbbSelected.Text
             Case "SetLocation"
-                Dim iValue = cbbSelected.SelectedValue.ToString
+                Dim iValue = If(cbbSelected.SelectedValue, "-1").ToString
                 If iValue = "-1" Then Exit Select
                 SelectLocationID = iValue
                 SelectLocation = cbbSelected.Text
             Case "SetBudget"
-                Dim iValue = cbbSelected.SelectedValue.ToString
+                Dim iValue = If(cbbSelected.SelectedValue, "-1").ToString
                 If iValue = "-1" Then Exit Select
                 SelectBudgetID = iValue
                 SelectBudget = cbbSelected.Text
             Case "SetProcess"
-                Dim iValue = cbbSelected.SelectedValue.ToString
+                Dim iValue = If(cbbSelected.SelectedValue, "-1").ToString
                 If iValue = "-1" Then Exit Select
                 SelectProcessID = iValue
                 SelectProcess = cbbSelected.Text
