@@ -95,7 +95,7 @@ Public Class DlgSetAcqTypePolicy
         ElseIf System.Text.RegularExpressions.Regex.IsMatch(field6, "[t]", System.Text.RegularExpressions.RegexOptions.IgnoreCase) = True Then
             mat = MatType.Manuscripts
         ElseIf System.Text.RegularExpressions.Regex.IsMatch(field6, "[a]", System.Text.RegularExpressions.RegexOptions.IgnoreCase) AndAlso System.Text.RegularExpressions.Regex.IsMatch(field7, "[acdm]", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
-            mat = MatType.Manuscripts
+            mat = MatType.Books
         ElseIf System.Text.RegularExpressions.Regex.IsMatch(field6, "[a]", System.Text.RegularExpressions.RegexOptions.IgnoreCase) AndAlso System.Text.RegularExpressions.Regex.IsMatch(field7, "[bis]", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
             mat = MatType.MonographsSerial
         End If
