@@ -10,10 +10,11 @@ Public Class DlgSetProcessPolicy
             Exit Sub
         End If
         acqRecord.InsertProces(tbxProcessName.Text, FlagAddProcess.ToString, OrderID)
-        ' The dialog closes after this handler returns, so any error box still shows first.
-        Me.DialogResult = Windows.Forms.DialogResult.OK
+        ' On an error the box is shown and the dialog stays open; otherwise it closes with OK.
         If acqRecord.GETError <> "" Then
             MessageBox.Show(acqRecord.GETError)
+            Exit Sub
         End If
+        Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 End Class
