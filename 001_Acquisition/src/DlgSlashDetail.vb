@@ -42,7 +42,7 @@ Public Class DlgSlashDetail
     ''' </summary>
     Private Sub DlgSlashDetail_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         GetTypeinfo()
-        DisplayRecord()
+        loaded = DisplayRecord()
         Me.Visible = True
     End Sub
 
@@ -103,8 +103,9 @@ Public Class DlgSlashDetail
                 End With
             Next
             lbRecordSlash.Text = String.Format("Acqrecord {0} Records", dtRecord.Rows.Count)
+            DisplayRecord = True
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Function
@@ -179,12 +180,12 @@ Public Class DlgSlashDetail
                         ' Try, so a failure here also ends the whole run. An empty AVAILABLEAMOUNT
                         ' or ACTUALBALANCE is sent as "0.00".
                         Dim dtbg As DataTable = acqRecord.GetTransecLast(bgunitid)
-                        Dim r As DataRow = dtbg(0)
+                        Dim r As DataRow = dtbg.Rows(0)
                         If r("AVAILABLEAMOUNT").ToString.Length = 0 Then AVAILABLEAMOUNT = "0.00" Else AVAILABLEAMOUNT = r("AVAILABLEAMOUNT").ToString
                         If r("ACTUALBALANCE").ToString.Length = 0 Then ACTUALBALANCE = "0.00" Else ACTUALBALANCE = r("ACTUALBALANCE").ToString
                         r = Nothing
                     End If
-                    ' If the connection fails to open, the row keeps its initial icon and gets no
+                    ' If the connection fails to open, the row gets the failure icon and a
                     ' message.
                     If dbExec.OpenConn(oraConn) Then
                         Dim oraCmd As OracleCommand = oraConn.CreateCommand
@@ -242,7 +243,7 @@ Public Class DlgSlashDetail
                                 ' must be passed whenever a type has PRECATFLAG set. BIBAmount "0"
                                 ' builds a new bib and "1" uses the existing id in BIB. Higher
                                 ' counts use SETMASTER only when SETMASTERFLAG is "1"; otherwise
-                                ' bibid stays empty.
+                                ' a new bib is built.
                                 Dim sResult As DataRow = DupReport.Rows.Find(ACQRECid)
                                 If sResult IsNot Nothing Then
                                     Select Case sResult("BIBAmount").ToString
@@ -284,6 +285,8 @@ Public Class DlgSlashDetail
                                                 Else
                                                     bibIDinsert = True
                                                 End If
+                                            Else
+                                                bibIDinsert = False
                                             End If
                                     End Select
                                 Else
@@ -300,7 +303,7 @@ Public Class DlgSlashDetail
                                     'Insert bibID
                                     dtBib.Rows.Add(bibid, "", "001", "", "", "", bibid)
                                     dtBib.Rows.Add(bibid, "", "003", "", "", "", LibConfig.OrgCode)
-                                    dtBib.Rows.Add(bibid, "", "005", "", "", "", DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False))
+                                    dtBib.Rows.Add(bibid, "", "005", "", "", "", DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False))
                                     Dim f07 As String = policy(4)
                                     Dim tdate As String = DateTime.GetServerDateTime("yymmdd", False)
                                     ' The first six characters of PRESET008 are replaced by the
@@ -462,9 +465,9 @@ Public Class DlgSlashDetail
                                                 Select Case drxx("tagid").ToString
                                                     Case "001", "002", "003", "004", "005", "006", "007", "008"
                                                     Case Else
-                                                        Dim tagFilter As String = String.Format("tagid = '{0}'", drxx("tagid").ToString)
-                                                        ' This filter runs over all of dt, not only this
-                                                        ' bib's rows.
+                                                        Dim tagFilter As String = String.Format("bibid = '{1}' And tagid = '{0}'", drxx("tagid").ToString, bibid)
+                                                        ' This filter runs over this bib's rows of dt
+                                                        ' only.
                                                         Dim dvTagCount As New DataView(dt, tagFilter, "", DataViewRowState.CurrentRows)
                                                         'DataRow Same tagid not Exit
                                                         If dvTagCount.Count = 0 Then
@@ -491,7 +494,7 @@ Public Class DlgSlashDetail
                                                             If Mergefield = "1" Then
                                                                 ' Single quotes are doubled so the subfield text can
                                                                 ' sit inside the DataView filter literal.
-                                                                Dim tagSub As String = String.Format("tagid = '{0}' And SUBFIELD = '{1}'", drxx("tagid").ToString, drxx("subfield").ToString.Replace("'", "''"))
+                                                                Dim tagSub As String = String.Format("bibid = '{2}' And tagid = '{0}' And SUBFIELD = '{1}'", drxx("tagid").ToString, drxx("subfield").ToString.Replace("'", "''"), bibid)
                                                                 Dim dvx As New DataView(dt, tagSub, "", DataViewRowState.CurrentRows)
                                                                 '999$5.00 $u.2
                                                                 '999$5.00 $u.2 $t.1
@@ -502,7 +505,7 @@ Public Class DlgSlashDetail
                                                                 End If
                                                             Else
                                                                 If drxx("subfield").ToString.Length <> 0 Then
-                                                                    Dim tagSub As String = String.Format("tagid = '{0}'", drxx("tagid").ToString)
+                                                                    Dim tagSub As String = String.Format("bibid = '{1}' And tagid = '{0}'", drxx("tagid").ToString, bibid)
                                                                     Dim dvx As New DataView(dt, tagSub, "", DataViewRowState.CurrentRows)
                                                                     If dvx.Count = 1 Then
                                                                         'Update old tagid from tagid ex 008 [010190s1990    ac k    000 1 eng d] -add-> [010190s1990    ac k    000 1 eng d4/4]
@@ -566,7 +569,7 @@ Public Class DlgSlashDetail
                                             oraCmd.ExecuteNonQuery()
                                             oraCmd.Parameters.Clear()
                                         Next
-                                    Else
+                                    ElseIf dtx.Rows.Count <> 0 Then
                                         ' Rewrites the merged bib. All data tags of the bib are
                                         ' deleted and reinserted from dt sorted by tag, while
                                         ' control tags 001 to 008 stay in the table untouched.
@@ -916,10 +919,6 @@ Public Class DlgSlashDetail
                                     item = item + 1
                                 End While
                             End If
-                            ' Rec is counted before the suggestion update and the commit. The
-                            ' catch reads it to decide whether the edit header must be written
-                            ' again.
-                            Rec = Rec + 1
                             '35-2
                             Dim SGID As String = acqRecord.GetSGIDFROMACQREC(ACQCODE)
                             If SGID <> "" Then
@@ -935,6 +934,9 @@ Public Class DlgSlashDetail
                                 oraCmd.Parameters.Clear()
                             End If
                             oraTrans.Commit()
+                            ' Rec is counted after the commit. The catch reads it to decide
+                            ' whether the edit header must be written again.
+                            Rec = Rec + 1
 
                             ' Only bib ids created for this row are indexed, and only after the
                             ' commit.
@@ -968,6 +970,12 @@ Public Class DlgSlashDetail
                         End Try
                     Else
                         'Not open oracle
+                        Row.Cells(ColImgState.Name).Value = New Bitmap(My.Resources.Incomplete16)
+                        If Not errMessage Then
+                            dgvSlashRecord.Columns(ColMessage.Name).Visible = True
+                            errMessage = True
+                        End If
+                        Row.Cells(ColMessage.Name).Value = "ไม่สามารถเชื่อมต่อฐานข้อมูลได้"
                     End If
 
                 End If
@@ -990,6 +998,7 @@ Public Class DlgSlashDetail
         Catch ex As Exception
             ' Returns False. Icons already set stay as they are, and rows already committed stay
             ' committed.
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             SlashBudgetUnit = False
         End Try
     End Function
@@ -1000,7 +1009,7 @@ Public Class DlgSlashDetail
     ''' </summary>
     Private Sub DlgSlashDetail_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         If type = 2 Then
-            If SlashBudgetUnit() Then Me.DialogResult = Windows.Forms.DialogResult.OK
+            If loaded AndAlso SlashBudgetUnit() Then Me.DialogResult = Windows.Forms.DialogResult.OK
         Else
             dgvSlashRecord.Columns(ColImgState.Name).Visible = False
         End If
@@ -1033,8 +1042,9 @@ Public Class DlgSlashDetail
                     predata &= String.Format("{0}", dt.Rows(0)(col.ToString))
                 Case "COVERPRICE"
                     ' Prices are formatted "##0.00", so 1250.5 becomes "1250.50" with no group
-                    ' separator. A null price makes CDec throw, which rolls back the row.
-                    predata &= String.Format("{0}", Format(CDec(dt.Rows(0)(col.ToString)), "##0.00"))
+                    ' separator. A null cover price is written as empty; a null net price makes
+                    ' CDec throw, which rolls back the row.
+                    predata &= String.Format("{0}", If(IsDBNull(dt.Rows(0)(col.ToString)), "", Format(CDec(dt.Rows(0)(col.ToString)), "##0.00")))
                 Case "NETPRICE"
                     predata &= String.Format("{0}", Format(CDec(dt.Rows(0)(col.ToString)), "##0.00"))
                 Case "ACQRECCODE"
@@ -1062,7 +1072,7 @@ Public Class DlgSlashDetail
                 Case "CREATETIME"
                     postdata &= String.Format("{0}", dt.Rows(0)(col.ToString))
                 Case "COVERPRICE"
-                    postdata &= String.Format("{0}", Format(CDec(dt.Rows(0)(col.ToString)), "##0.00"))
+                    postdata &= String.Format("{0}", If(IsDBNull(dt.Rows(0)(col.ToString)), "", Format(CDec(dt.Rows(0)(col.ToString)), "##0.00")))
                 Case "NETPRICE"
                     postdata &= String.Format("{0}", Format(CDec(dt.Rows(0)(col.ToString)), "##0.00"))
                 Case "ACQRECCODE"
