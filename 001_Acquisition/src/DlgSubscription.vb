@@ -111,7 +111,9 @@ Public Class DlgSubscription
                 ' item and register rows are already committed when the lookups below run, and a
                 ' rollback of this transaction does not remove them.
                 If dtacq Is Nothing OrElse dtacq.Rows.Count = 0 Then
-                    If Insert_AcqItem() Then
+                    If Not Insert_AcqItem() Then
+                        tran.Rollback()
+                        Return False
                     End If
                 End If
                 ' ExecuteScalar returns only the first column of the first row, so one regid is
@@ -317,6 +319,7 @@ Public Class DlgSubscription
 
                 'ทำ resource history
                 strSQL = objresource.Insert_ResourceHistory(acqitemId, resourceType, "")
+                cmd.Parameters.Clear()
                 cmd.CommandText = strSQL
                 cmd.ExecuteNonQuery()
 
@@ -379,7 +382,7 @@ Public Class DlgSubscription
             Exit Sub
         End If
 
-        If cmbVendor.SelectedValue.ToString = "0" Then
+        If cmbVendor.SelectedValue Is Nothing OrElse cmbVendor.SelectedValue.ToString = "0" Then
             MessageBox.Show(getMessage("โปรดระบุตัวแทนจำหน่าย"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
