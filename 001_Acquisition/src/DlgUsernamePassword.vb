@@ -124,6 +124,10 @@ Public Class DlgUsernamePassword
                     Exit Sub
                 End If
             End If
+        Else
+            MessageBox.Show(getMessage("โปรดระบุชื่อผู้ใช้งาน"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            txtUsername.Select()
+            Exit Sub
         End If
 
         Try
