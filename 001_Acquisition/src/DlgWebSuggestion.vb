@@ -37,6 +37,8 @@ Public Class DlgWebSuggestion
     Dim Filter As Boolean = False
     Dim CreateCount As Integer = 0
     Dim Editmodes As String = ""
+    Dim EditRow As Integer = -1
+    Dim EditCol As Integer = -1
     Private Property colmath_H As New Hashtable
     Private Property GetDuplicate As String
 
@@ -60,7 +62,9 @@ Public Class DlgWebSuggestion
                     selectlist.Add(row.Index)
 
                     If VerifyType(row.Index) Then
-                        ReNeccessary(row.Index)
+                        If GetOptionType(row.Cells(RecTypeID.Name).Value.ToString) Then
+                            ReNeccessary(row.Index)
+                        End If
                     End If
 
                 Next
@@ -270,6 +274,9 @@ Public Class DlgWebSuggestion
     Private Sub tsbRefresh_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbRefresh.Click
         ' Refresh reruns the load. While a filter is active, it redisplays the filtered rows
         ' without reloading from the database.
+        If Filter Then
+            DataFilterSearch()
+        End If
         DlgWebSuggestion_Load(sender, e)
     End Sub
 
@@ -338,20 +345,19 @@ Public Class DlgWebSuggestion
                 If Editmodes.Length <> 0 Then
                     If Editmodes <> mode Then
                         ' Editmodes holds the cell opened by double-click: the row index as two
-                        ' digits, then the column index. Row 5, column 30 gives "0530", so
-                        ' Mid(...,1,2) is "05" and Mid(...,3,2) is "30". This layout holds only
-                        ' while the row index has at most two digits.
-                        Dim ACQSID As String = dgvWebsuggest.Rows(Mid(Editmodes, 1, 2)).Cells(ColSACQID.Name).Value.ToString
+                        ' digits, then the column index. Row 5, column 30 gives "0530".
+                        ' EditRow and EditCol hold the same row and column as numbers.
+                        Dim ACQSID As String = dgvWebsuggest.Rows(EditRow).Cells(ColSACQID.Name).Value.ToString
                         Try
                             ' "30" and "31" are the positions of ColCoverPrice and ColNetPrice in
                             ' the grid's column list. Reordering the designer columns changes
                             ' which cell gets reformatted here. Example: "1250.5" becomes
                             ' "1,250.50".
-                            If Mid(Editmodes, 3, 2) = "30" Then
-                                dgvWebsuggest.Rows(Mid(Editmodes, 1, 2)).Cells(ColCoverPrice.Name).Value = Format(CDec(dgvWebsuggest.Rows(Mid(Editmodes, 1, 2)).Cells(ColCoverPrice.Name).Value.ToString), "#,##0.00")
+                            If EditCol = 30 Then
+                                dgvWebsuggest.Rows(EditRow).Cells(ColCoverPrice.Name).Value = Format(CDec(dgvWebsuggest.Rows(EditRow).Cells(ColCoverPrice.Name).Value.ToString), "#,##0.00")
                             End If
-                            If Mid(Editmodes, 3, 2) = "31" Then
-                                dgvWebsuggest.Rows(Mid(Editmodes, 1, 2)).Cells(ColNetPrice.Name).Value = Format(CDec(dgvWebsuggest.Rows(Mid(Editmodes, 1, 2)).Cells(ColNetPrice.Name).Value.ToString), "#,##0.00")
+                            If EditCol = 31 Then
+                                dgvWebsuggest.Rows(EditRow).Cells(ColNetPrice.Name).Value = Format(CDec(dgvWebsuggest.Rows(EditRow).Cells(ColNetPrice.Name).Value.ToString), "#,##0.00")
                             End If
                         Catch ex As Exception
 
@@ -365,7 +371,7 @@ Public Class DlgWebSuggestion
                         ' Copies the edited grid row back into dtSuggestion, found by sgid, so a
                         ' later filter or refresh shows the edited values.
                         Dim dr As DataRow = dtSuggestion.Select(String.Format("sgid = '{0}'", ACQSID)).FirstOrDefault
-                        Dim row As DataGridViewRow = dgvWebsuggest.Rows(Mid(Editmodes, 1, 2))
+                        Dim row As DataGridViewRow = dgvWebsuggest.Rows(EditRow)
                         dr!sgtitle = ckdbnull(row.Cells(ColTitle.Name).Value)
                         dr!sgauthor = ckdbnull(row.Cells(ColAuthor.Name).Value)
                         dr!sgisbn = ckdbnull(row.Cells(ColISN.Name).Value)
@@ -550,9 +556,9 @@ Public Class DlgWebSuggestion
 
     Private Sub tsblanguage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsblanguage.Click
 
-        ' VB's And does not short-circuit, so VerifyBuforeEvent runs even when getlistselect
-        ' returns False. The same holds in the other toolbar handlers.
-        If getlistselect() And VerifyBuforeEvent() Then
+        ' AndAlso skips VerifyBuforeEvent when getlistselect returns False. The same holds in
+        ' the other toolbar handlers.
+        If getlistselect() AndAlso VerifyBuforeEvent() Then
 
             If Not LoadLanguage Then
                 getLanguage()
@@ -563,7 +569,7 @@ Public Class DlgWebSuggestion
             dlgSetLanguage.TypeButton = "SetLanguage"
 
             If dlgSetLanguage.ShowDialog = DialogResult.OK Then
-                If Not SelectTypeID Is Nothing And SelectTypeID <> "-1" Then
+                If Not dlgSetLanguage.SelectLangCode Is Nothing Then
                     For Each i As Integer In selectlist
 
                         UpdataData(i, dgvWebsuggest.Rows(i).Cells(ColSACQID.Name).Value.ToString, ColLangcode_ID.Name, dlgSetLanguage.SelectLangCode)
@@ -582,7 +588,7 @@ Public Class DlgWebSuggestion
     End Sub
 
     Private Sub tsbLocation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbLocation.Click
-        If getlistselect() And VerifyBuforeEvent() Then
+        If getlistselect() AndAlso VerifyBuforeEvent() Then
 
             If Not LoadLocation Then
                 getLocation()
@@ -593,7 +599,7 @@ Public Class DlgWebSuggestion
             dlgSetLocation.TypeButton = "SetLocation"
 
             If dlgSetLocation.ShowDialog = DialogResult.OK Then
-                If Not SelectTypeID Is Nothing And SelectTypeID <> "-1" Then
+                If Not dlgSetLocation.SelectLocationID Is Nothing Then
                     For Each i As Integer In selectlist
                         UpdataData(i, dgvWebsuggest.Rows(i).Cells(ColSACQID.Name).Value.ToString, ColLocation_ID.Name, dlgSetLocation.SelectLocationID)
                         UpdataData(i, dgvWebsuggest.Rows(i).Cells(ColSACQID.Name).Value.ToString, ColLocation.Name, dlgSetLocation.SelectLocation)
@@ -609,7 +615,7 @@ Public Class DlgWebSuggestion
     End Sub
 
     Private Sub tsbbudget_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbbudget.Click
-        If getlistselect() And VerifyBuforeEvent() Then
+        If getlistselect() AndAlso VerifyBuforeEvent() Then
             Dim Netprice As Decimal = 0
             For Each i As Integer In selectlist
                 Dim Snetprice As Decimal = 0
@@ -694,7 +700,7 @@ Public Class DlgWebSuggestion
 
 
     Private Sub tsbCreate_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbCreate.Click
-        If getlistselect() And VerifyBuforeEvent() Then
+        If getlistselect() AndAlso VerifyBuforeEvent() Then
             Dim CREATEOFFICER As String = Member.Users.UserID
             Dim CLOSEOFFICER As String = ""
             Dim ACQRECCODE As String = ""
@@ -834,9 +840,10 @@ Public Class DlgWebSuggestion
                                 .USERID = row.Cells(ColUserID.Name).Value.ToString
 
                                 Dim ARLists As New ArrayList
-                                ' Neccessary is the required-field list of the type last loaded by
-                                ' GetOptionType. A row missing any of those fields is still
+                                ' Neccessary is the required-field list of this row's type, loaded
+                                ' by GetOptionType. A row missing any of those fields is still
                                 ' inserted, but with completeflag 0.
+                                GetOptionType(.ACQRECTYPEID)
                                 ARLists = acqRecord.NecessaryField(.AUTHOR, .BUDGETID, .Copy.ToString(), .COVERPRICE.ToString(), .EDITION, .EXPIREDATE, .INVOICEEVDPATH, .INVOICENUMBER, .ISN, .LANGCODE, .LOCATIONID, .NETPRICE.ToString(), .NOTE, .ORDEREVDPATH, .ORDERNUMBER, .PRIOID.ToString(), .PUBLISHERID, .QUANTITY.ToString(), .REASON, .TITLE, .UNIT, .UNITID, .VDID, .YEAR, Neccessary)
 
                                 If ARLists.Count <> 0 Then
@@ -1128,7 +1135,7 @@ Public Class DlgWebSuggestion
 
             If InStr(_Duplicate, "/ISN/") > 0 Then
                 If chkDBNull(dr.Cells(ColISN.Name).Value).Length <> 0 Then
-                    VISN = chkDBNull(dr.Cells(ColISN.Name).Value).Replace("-", "''")
+                    VISN = chkDBNull(dr.Cells(ColISN.Name).Value).Replace("-", "")
                     VKeyword &= VISN
                 End If
             End If
@@ -1550,7 +1557,7 @@ Public Class DlgWebSuggestion
             End If
 
             If C_ISN.Length <> 0 Then
-                C_ISN = C_ISN.Replace("-", "''")
+                C_ISN = C_ISN.Replace("-", "")
                 C_ISN = acqRecord.RepleceForFilter(C_ISN)
                 If First Then
                     strWHERE &= String.Format(" {0} sgisbn Like '%{1}%'", AND_OP, C_ISN)
@@ -1761,6 +1768,8 @@ Public Class DlgWebSuggestion
                 Else
                     Editmodes = String.Format("{0}{1}", row, col)
                 End If
+                EditRow = row
+                EditCol = col
                 ' The toolbar stays disabled until the edit is closed by clicking another cell, so
                 ' no bulk action runs on a half-edited row.
                 ToolStrip1.Enabled = False
