@@ -59,8 +59,8 @@ Public Class DlgWebSuggestionManage
     Private Sub GetDetailRecordView()
         Try
             Dim dt As DataTable = acqRecord.GetCurrentRecordSuggestion(SGID)
-            ' Rows(0) throws when no suggestion matches SGID. The outer Catch swallows it, leaving
-            ' every field empty.
+            ' Rows(0) throws when no suggestion matches SGID. The outer Catch reports it, and every
+            ' field stays empty.
             Dim dr = dt.Rows(0)
             Dim txt As String = dr("SUGGESTUSERID").ToString
             Dim dtUser As DataTable = acqRecord.GetInfo(txt)
@@ -124,15 +124,17 @@ Public Class DlgWebSuggestionManage
                 tbxquantity.Text = ""
             End If
 
-            ' A blank quantity is kept as "", so CDec throws here. The outer Catch then skips this
-            ' line and the label keeps "Total Price 0 ฿". For example, net price 150.00 and
+            ' A blank quantity is kept as "", so the total is not computed and the label keeps
+            ' "Total Price 0 ฿". For example, net price 150.00 and
             ' quantity 2 show "Total Price 300.00 ฿".
-            tn = CDec(tbxnetprice.Text) * CDec(tbxquantity.Text)
-            lbTotal.Text = String.Format("Total Price {0} ฿", Format(tn, "#,##0.00"))
+            If tbxquantity.Text <> "" Then
+                tn = CDec(tbxnetprice.Text) * CDec(tbxquantity.Text)
+                lbTotal.Text = String.Format("Total Price {0} ฿", Format(tn, "#,##0.00"))
+            End If
 
             dr = Nothing
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
