@@ -4,8 +4,9 @@ Public Class DlginfoUpdate
     Private Cols As String()
     Private colRollback As String()
     Public Sub New()
-        ' Each label is the name minus its first three characters, so "ColTitle" shows as "Title".
-        ' The same names are the keys looked up in both hashtables and in ColMark.
+        ' Each label is the name minus its "Col" prefix, so "ColTitle" shows as "Title" and
+        ' "RecTypeID" stays whole. The names are those of the worklist grid's columns and are the
+        ' keys looked up in both hashtables and in ColMark.
         Cols = {"RecTypeID", "ColRecTypeName", "ColACQID", "ColAcqCode", "ColPrio_ID", "ColPrio", "ColTitle", "ColAuthor", "ColISN", "ColLangcode_ID", "ColLanguage", "ColPublisher_ID", "ColPublisher", "ColYear", "ColEdition", "ColUnit", "ColCopy", "ColExpiredate", "ColLocation_ID", "ColLocation", "ColReason", "ColVendor_ID", "ColVendor", "ColCoverPrice", "ColNetPrice", "ColQuantity", "ColBudget_ID", "ColBudget", "ColUnitID_ID", "ColUnitName", "ColNote", "ColUserID", "ColSuggestionPerson", "ColOnum", "ColOEvi", "ColINum", "ColIEvi", "ColProcessID", "ColProcess"}
         colRollback = {"acqreccode", "acqrecsourceid", "acqrecstatusid", "acqrectypeid", "author", "budgetid", "completeflag", "coverprice", "createdate", "createofficer", "createtime", "edition", "expiredate", "invoiceevdpath", "invoicenumber", "isbnissn", "langcode", "locationid", "name", "netprice", "note", "orderevdpath", "ordernumber", "prioid", "processid", "publisherid", "quantity", "reason", "unit", "unitid", "userid", "vdid", "year"}
         ' This call is required by the designer.
@@ -32,7 +33,7 @@ Public Class DlginfoUpdate
 
                 ' A key missing from either hashtable yields Nothing, which leaves that cell
                 ' blank.
-                dgvinfo.Rows.Add(row.Substring(3), infoOld(row), infoNew(row))
+                dgvinfo.Rows.Add(row.Substring(If(row.StartsWith("Col"), 3, 0)), infoOld(row), infoNew(row))
 
             Else
                 ' ToString is called on the hashtable value, so both tables must hold a
