@@ -298,10 +298,10 @@ Public Class DocumentLayout
         Dim xNodeStyle As XmlNode
         ' Every Image in the report gets the same logo size and position. Top is always 0.
         For Each vTextNode As XmlNode In xDoc.GetElementsByTagName("Image")
-            setNodeProperty(xDoc, vTextNode, "Height", cm2in(_logoHeight) & "in")
-            setNodeProperty(xDoc, vTextNode, "Width", cm2in(_logoWidth) & "in")
-            setNodeProperty(xDoc, vTextNode, "Left", _logoPosition & "in")
-            setNodeProperty(xDoc, vTextNode, "Top", _logoTop & "in")
+            setNodeProperty(xDoc, vTextNode, "Height", cm2in(_logoHeight).ToString(System.Globalization.CultureInfo.InvariantCulture) & "in")
+            setNodeProperty(xDoc, vTextNode, "Width", cm2in(_logoWidth).ToString(System.Globalization.CultureInfo.InvariantCulture) & "in")
+            setNodeProperty(xDoc, vTextNode, "Left", _logoPosition.ToString(System.Globalization.CultureInfo.InvariantCulture) & "in")
+            setNodeProperty(xDoc, vTextNode, "Top", _logoTop.ToString(System.Globalization.CultureInfo.InvariantCulture) & "in")
         Next
         If isEnvelope = True Then
             For Each vTextNode As XmlNode In xDoc.GetElementsByTagName("Textbox")
@@ -315,9 +315,9 @@ Public Class DocumentLayout
             ' Needs Page directly under Report. If it is missing, the node is Nothing and no page
             ' property is set.
             xNodeStyle = xDoc("Report")("Page")
-            setNodeProperty(xDoc, xNodeStyle, "PageHeight", (_enH) & "cm")
+            setNodeProperty(xDoc, xNodeStyle, "PageHeight", _enH.ToString(System.Globalization.CultureInfo.InvariantCulture) & "cm")
             xNodeStyle = xDoc("Report")("Page")
-            setNodeProperty(xDoc, xNodeStyle, "PageWidth", (_enW) & "cm")
+            setNodeProperty(xDoc, xNodeStyle, "PageWidth", _enW.ToString(System.Globalization.CultureInfo.InvariantCulture) & "cm")
 
             xNodeStyle = xDoc("Report")("Page")
             ' Envelopes use fixed 1 cm margins, whatever margins are stored for the page.
@@ -337,18 +337,18 @@ Public Class DocumentLayout
             Next
 
             xNodeStyle = xDoc("Report")("Page")
-            setNodeProperty(xDoc, xNodeStyle, "PageHeight", (_pageHeight) & "cm")
+            setNodeProperty(xDoc, xNodeStyle, "PageHeight", _pageHeight.ToString(System.Globalization.CultureInfo.InvariantCulture) & "cm")
             xNodeStyle = xDoc("Report")("Page")
-            setNodeProperty(xDoc, xNodeStyle, "PageWidth", (_pageWidth) & "cm")
+            setNodeProperty(xDoc, xNodeStyle, "PageWidth", _pageWidth.ToString(System.Globalization.CultureInfo.InvariantCulture) & "cm")
 
             xNodeStyle = xDoc("Report")("Page")
-            setNodeProperty(xDoc, xNodeStyle, "LeftMargin", (_marginLeft) & "cm")
+            setNodeProperty(xDoc, xNodeStyle, "LeftMargin", _marginLeft.ToString(System.Globalization.CultureInfo.InvariantCulture) & "cm")
             xNodeStyle = xDoc("Report")("Page")
-            setNodeProperty(xDoc, xNodeStyle, "RightMargin", (_marginRight) & "cm")
+            setNodeProperty(xDoc, xNodeStyle, "RightMargin", _marginRight.ToString(System.Globalization.CultureInfo.InvariantCulture) & "cm")
             xNodeStyle = xDoc("Report")("Page")
-            setNodeProperty(xDoc, xNodeStyle, "TopMargin", (_marginTop) & "cm")
+            setNodeProperty(xDoc, xNodeStyle, "TopMargin", _marginTop.ToString(System.Globalization.CultureInfo.InvariantCulture) & "cm")
             xNodeStyle = xDoc("Report")("Page")
-            setNodeProperty(xDoc, xNodeStyle, "BottomMargin", (_marginBottom) & "cm")
+            setNodeProperty(xDoc, xNodeStyle, "BottomMargin", _marginBottom.ToString(System.Globalization.CultureInfo.InvariantCulture) & "cm")
         End If
 
         xDoc.Save(_docPath)
