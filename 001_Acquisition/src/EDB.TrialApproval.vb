@@ -133,7 +133,7 @@ Partial Public Class EDB
                             warning = "-ไม่ระบุตัวแทนจำหน่าย"
                         ' The string is compared with an integer, so it is converted to a number
                         ' first; "0" and "0.00" both count as no price.
-                        ElseIf .Rows(i).Item("EDBPRICE").ToString() = 0 Then
+                        ElseIf .Rows(i).Item("EDBPRICE").ToString() = "" OrElse .Rows(i).Item("EDBPRICE").ToString() = 0 Then
                             .Rows(i)("Complete") = My.Resources.Incomplete16
                             .Rows(i)("ToolTip") = "No"
                             warning = "-ไม่ระบุราคา"
@@ -168,12 +168,12 @@ Partial Public Class EDB
             strSQL &= " (select pt.fnamethai || ' ' || pt.lnamethai"
             strSQL &= " from lib_ptmember pt,lib_ptuser u"
             strSQL &= " where e.edbsuggestuserid =pt.memberid and u.memberid=pt.memberid "
-            strSQL &= " ) as usersuggest , p.pcsdetailthai as pstatus,t.*"
+            strSQL &= " ) as usersuggest , s.pcsdetailthai as pstatus,t.*"
             strSQL &= " from lib_acqedbtrialorder d ,"
             strSQL &= " lib_ptmember p,"
             strSQL &= " lib_acqedb e,"
             strSQL &= " lib_acqvendor v,"
-            strSQL &= " lib_acqprocessstatus p,"
+            strSQL &= " lib_acqprocessstatus s,"
             strSQL &= " lib_acqdocumenttemplate t,lib_prefix b"
             ' Selects the rows of one trial order. The template is picked by abbreviation, type
             ' and the current location.
@@ -182,7 +182,7 @@ Partial Public Class EDB
             strSQL &= " and e.edbtrid       =d.edbtrid"
             strSQL &= " and e.edbvdid       =v.vdid"
             strSQL &= " and d.edbtrapprover = p.memberid"
-            strSQL &= " and p.pcsid         =e.edbstatus"
+            strSQL &= " and s.pcsid         =e.edbstatus"
             strSQL &= " and t.docabb='" & docname.Replace("'", "''") & "'"
             ' doctype is an Integer, so it goes into the SQL without quotes.
             strSQL &= " and t.doctype=" & doctype

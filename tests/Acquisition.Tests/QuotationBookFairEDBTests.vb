@@ -407,6 +407,31 @@ Public Class QuotationBookFairEDBTests
     End Sub
 
     <Fact>
+    Public Sub A30_TrialDocumentsWaitingForApprovalListedAndPrinted()
+        ' Two trial approval documents waiting for approval: one of an e-database with its price,
+        ' one of an e-database whose price was left out.
+        db.Execute("insert into lib_acqedbtrialorder(edbtrid, edbtrnumber, edbtrorderdate, edbtrapprover, edbtrprintflag, edbtrsendmailflag, officerid) values (901, 'EDB-T901', '25700105', 1, 0, 0, 1), (902, 'EDB-T902', '25700105', 1, 0, 0, 1)")
+        db.Execute("insert into lib_acqedb(edbid, edbtitle, edbvdid, edbstatus, edbtrid, edbprice) values (901, 'ฐานข้อมูลสถิติ', 1, 201, 901, 500), (902, 'ฐานข้อมูลข่าว', 1, 201, 902, null)")
+        Try
+            Dim apv = Open("edb-apvtrial")
+            Dim waiting = Page(apv, "TabControl1", 1)
+            Dim docs = Field(Of DataGridView)(waiting, "dgvList")
+            Dim unpriced = docs.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(DirectCast(r.DataBoundItem, DataRowView)("edbtrid")) = "902")
+            docs.CurrentCell = unpriced.Cells(0)
+            Dim detail = DirectCast(Field(Of DataGridView)(waiting, "dgvDetail").Rows(0).DataBoundItem, DataRowView)
+            Assert.Equal("-ไม่ระบุราคา", CStr(detail("CompleteComment")))
+            ' The priced one's document is printed.
+            docs.CurrentCell = docs.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(DirectCast(r.DataBoundItem, DataRowView)("edbtrid")) = "901").Cells(0)
+            Dim asked = Run("OK", Sub() Click(waiting, "พิมพ์"))
+            Assert.True(asked.FirstOrDefault = "FrmShowDocument", String.Join(" | ", asked))
+            apv.Close()
+        Finally
+            db.Execute("delete from lib_acqedb where edbid in (901, 902)")
+            db.Execute("delete from lib_acqedbtrialorder where edbtrid in (901, 902)")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub A29_BookFairTitleSavedAfterBooksIsChosenAgain()
         ' On the selection screen's book-fair dialog the officer picks maps, then books again.
         Dim selection = Open("selectacq")
