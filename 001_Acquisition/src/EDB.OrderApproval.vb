@@ -15,7 +15,7 @@ Partial Public Class EDB
             ' Nothing back.
             docid = NumericList(docid)
             If LocalSettings.Default.SysCulture.ToString = "en" Then
-                strSQL = "select h.esgid as oldedbid,d.* , e.*,b.prefixabbnameeng ||p.memberid,p.fnameeng || ' ' || p.lnameeng as approver,p.email"
+                strSQL = "select h.esgid as oldedbid,d.* , e.*,p.memberid,b.prefixabbnameeng ||p.fnameeng || ' ' || p.lnameeng as approver,p.email"
                 strSQL &= ",nvl(v.vdnameeng,v.vdnameth) as vendor,v.vdaddreng as vdaddress,vdpostcode,v.vdtel,v.vdfax,v.vdprovince,v.vdcontectperson,v.vdmail"
                 strSQL &= " ,(select pt.fnamethai || ' ' || pt.lnamethai from   lib_ptmember pt,lib_ptuser u where e.edbsuggestuserid = pt.memberid and u.memberid=pt.memberid) as usersuggest"
                 strSQL &= " ,s.pcsdetailthai as pstatus,t.*"
@@ -331,7 +331,7 @@ Partial Public Class EDB
                             .Rows(row).Item("Complete") = My.Resources.Incomplete16
                             .Rows(row).Item("ToolTip") = "No"
                             comstr = "-ไม่ระบุตัวแทนจำหน่าย"
-                        ElseIf .Rows(row).Item("EDBPRICE").ToString = 0 Then
+                        ElseIf Val(.Rows(row).Item("EDBPRICE").ToString) = 0 Then
                             .Rows(row)("Complete") = My.Resources.Incomplete16
                             .Rows(row).Item("ToolTip") = "No"
                             comstr = "-ไม่ระบุราคา"
