@@ -97,6 +97,7 @@ Partial Public Class EDB
                     ' This is the id the sequence gave the copy just inserted. The history row and
                     ' the pickchoose repoint both use it.
                     tempid = oCMD.Parameters(":tempid").Value.ToString()
+                    oCMD.Parameters.Clear()
 
                     'Create History
                     strSQL = "insert into lib_acqedbcreatehistory(esgid,edbid,edbcreatedate,edbcreatetime,officerid)"
@@ -203,7 +204,7 @@ Partial Public Class EDB
 
             If BelsaVik.LocalSettings.Default.SysCulture.ToString = "en" Then
 
-                strSQL = "select h.esgid as oldedbid,d.* , e.*,b.prefixabbnameeng ||p.memberid,p.fnameeng || ' ' || p.lnameeng as approver"
+                strSQL = "select h.esgid as oldedbid,d.* , e.*,p.memberid,b.prefixabbnameeng ||p.fnameeng || ' ' || p.lnameeng as approver"
                 strSQL &= ",nvl(v.vdnameeng,v.vdnameth) as vendor"
                 strSQL &= " ,(select pt.fnamethai || ' ' || pt.lnamethai from   lib_ptmember pt,lib_ptuser u where e.edbsuggestuserid = u.userid and u.memberid=pt.memberid) as usersuggest"
                 strSQL &= " ,s.pcsdetailthai as pstatus"
