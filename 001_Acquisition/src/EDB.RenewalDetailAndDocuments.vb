@@ -11,7 +11,7 @@ Partial Public Class EDB
             ' read, and in which vendor name nvl prefers: English first here, Thai first in the
             ' other branch.
             If LocalSettings.Default.SysCulture.ToString = "en" Then
-                strSQL = "select d.* , e.*,b.prefixabbnameeng ||p.memberid,p.fnameeng || ' ' || p.lnameeng as approver"
+                strSQL = "select d.* , e.*,p.memberid,b.prefixabbnameeng ||p.fnameeng || ' ' || p.lnameeng as approver"
                 strSQL &= ",nvl(v.vdnameeng,v.vdnameth) as vendor"
                 strSQL &= " ,(select pt.fnamethai || ' ' || pt.lnamethai from   lib_ptmember pt,lib_ptuser u where e.edbsuggestuserid = u.userid and u.memberid=pt.memberid) as usersuggest"
                 strSQL &= " ,s.pcsdetailthai as pstatus"
@@ -116,7 +116,7 @@ Partial Public Class EDB
                             .Rows(i)("Complete") = My.Resources.Incomplete16
                             .Rows(i)("ToolTip") = "No"
                             str = "-ไม่ระบุตัวแทนจำหน่าย"
-                        ElseIf CDbl(.Rows(i)("EDBPRICE").ToString) = 0 Then
+                        ElseIf .Rows(i)("EDBPRICE").ToString.Trim.Length = 0 OrElse CDbl(.Rows(i)("EDBPRICE").ToString) = 0 Then
                             .Rows(i)("Complete") = My.Resources.Incomplete16
                             .Rows(i)("ToolTip") = "No"
                             str = "-ไม่ระบุราคา"
