@@ -107,6 +107,7 @@ Partial Public Class EDB
             checkMessage = checkMessage & vbCrLf & "ไม่ซ้ำ จากฐานข้อมูลงานจัดซื้อจัดหา"
         Else
             isRepeat = True
+            RepeatNote = "ซ้ำ จากฐานข้อมูลงานจัดซื้อจัดหา"
             checkMessage = checkMessage & vbCrLf & "ซ้ำ จากฐานข้อมูลงานจัดซื้อจัดหา"
         End If
 
@@ -159,7 +160,7 @@ Partial Public Class EDB
             checkMessage = checkMessage & SearchStatusCopy(strTitle.Replace("'", "''"))
             ' The second call runs the same query again in sum mode to get the total count for the
             ' note.
-            RepeatNote &= "ซ้ำ จากฐานข้อมูลงานจัดซื้อจัดหา" & " จำนวน " & SearchStatusCopy(strTitle.Replace("'", "''"), True) & " รายการ"
+            RepeatNote = "ซ้ำ จากฐานข้อมูลงานจัดซื้อจัดหา" & " จำนวน " & SearchStatusCopy(strTitle.Replace("'", "''"), True) & " รายการ"
 
         End If
 
@@ -193,7 +194,7 @@ Partial Public Class EDB
         " where e.esgtitle = '" & esgtitle & "'" &
         " and e.esgstatus =p.pcsid" &
         " group by e.esgtitle,nvl(p.pcsdetailthai,p.pcsdetaileng)" &
-        " union" &
+        " union all" &
         " select count(e.edbid) as countid ,nvl(p.pcsdetailthai,p.pcsdetaileng) as pcsdetail " &
         " from lib_acqedb e ,  lib_acqprocessstatus p" &
         " where e.edbtitle = '" & esgtitle & "'" &
