@@ -42,7 +42,7 @@ Public Class FrmCash
             Me.TabPage1.Controls.Add(objCashResource)
             objCashResource.Dock = DockStyle.Fill
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         ' Add any initialization after the InitializeComponent() call.
 
@@ -51,7 +51,7 @@ Public Class FrmCash
     Private Sub tabCash_SelectedIndexChanged(sender As Object, e As EventArgs) Handles tabCash.SelectedIndexChanged
         Select Case tabCash.SelectedIndex
             Case 0
-                ' If building the new view throws, the error is dropped and the page stays empty
+                ' If building the new view throws, the error is shown and the page stays empty
                 ' until the tab is selected again.
                 Try
                     If objCashResource IsNot Nothing Then
@@ -66,7 +66,7 @@ Public Class FrmCash
                     ' maximized.
                     objCashResource.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             ' Selecting the requisition tab always reloads TabPage4, the same view that index 0 of
             ' tabREQUISTION loads, whichever inner page is showing.
@@ -80,7 +80,7 @@ Public Class FrmCash
                     Me.TabPage4.Controls.Add(objCashRequistion)
                     objCashRequistion.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             ' Likewise, selecting the borrowing tab always reloads TabPage6, matching index 0 of
             ' tabBorrowing.
@@ -94,7 +94,7 @@ Public Class FrmCash
                     Me.TabPage6.Controls.Add(objCashBorrowing)
                     objCashBorrowing.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
         End Select
     End Sub
@@ -111,7 +111,7 @@ Public Class FrmCash
                     Me.TabPage4.Controls.Add(objCashRequistion)
                     objCashRequistion.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Case 1
                 Try
@@ -123,7 +123,7 @@ Public Class FrmCash
                     Me.TabPage5.Controls.Add(objCashRequistionhis)
                     objCashRequistionhis.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
         End Select
     End Sub
@@ -140,7 +140,7 @@ Public Class FrmCash
                     Me.TabPage6.Controls.Add(objCashBorrowing)
                     objCashBorrowing.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Case 1
                 Try
@@ -152,7 +152,7 @@ Public Class FrmCash
                     Me.TabPage7.Controls.Add(objCashBorrowingClear)
                     objCashBorrowingClear.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Case 2
                 Try
@@ -164,7 +164,7 @@ Public Class FrmCash
                     Me.TabPage8.Controls.Add(objCashBorrowinghis)
                     objCashBorrowinghis.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
         End Select
     End Sub
