@@ -32,7 +32,7 @@ Public Class FrmAcqSerialSelect
             Me.TabPage1.Controls.Add(objMnRegister)
             objMnRegister.Dock = DockStyle.Fill
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -54,13 +54,14 @@ Public Class FrmAcqSerialSelect
                     If Not objMnRegister Is Nothing Then
                         Me.TabPage1.Controls.Clear()
                         objMnRegister.Dispose()
+                        objMnRegister = Nothing
                     End If
 
                     objMnRegister = New UcManageRegister
                     Me.TabPage1.Controls.Add(objMnRegister)
                     objMnRegister.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
             Case 1
@@ -75,7 +76,7 @@ Public Class FrmAcqSerialSelect
                     Me.TabPage2.Controls.Add(objMnMember)
                     objMnMember.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
             Case 2
@@ -90,7 +91,7 @@ Public Class FrmAcqSerialSelect
                     Me.TabPage3.Controls.Add(objMnHistory)
                     objMnHistory.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
         End Select
