@@ -175,7 +175,11 @@ Public Class FrmAcqRollBack
                             Else
                                 ' An empty snapshot value is written as '', which Oracle stores as
                                 ' NULL.
-                                strSQL &= String.Format("{0} = ''", u)
+                                If u = "name" Then
+                                    strSQL &= "title = ''"
+                                Else
+                                    strSQL &= String.Format("{0} = ''", u)
+                                End If
 
                             End If
 
@@ -319,14 +323,14 @@ Public Class FrmAcqRollBack
                         End If
 
                         ' On the first sight of a unit, its balances are taken from that unit's
-                        ' row with the highest acqtransacid. If the unit has no rows, dtActemp(0)
+                        ' row with the highest acqtransacid. If the unit has no rows, dtActemp.Rows(0)
                         ' throws and the transaction rolls back.
                         If dr_Cost Is Nothing Then
                             strSQL = "Select acqtransacid, availableamount, actualbalance
                                 from lib_acqrectransac
                                 where acqtransacid =  (select max(acqtransacid) from lib_acqrectransac where unitid = '" & Replace(Unit, "'", "''") & "')"
                             dtActemp = db.GetRows(strSQL)
-                            Dim drAcotemp As DataRow = dtActemp(0)
+                            Dim drAcotemp As DataRow = dtActemp.Rows(0)
 
                             Dim drCostNew As DataRow = dt_Cost.NewRow
                             drCostNew("UNITID") = Unit
