@@ -16,7 +16,7 @@ Public Class FrmAcqSrlClaim
             TabPage1.Controls.Add(objClaim)
             objClaim.Dock = DockStyle.Fill
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
@@ -35,7 +35,7 @@ Public Class FrmAcqSrlClaim
                     TabPage1.Controls.Add(objClaim)
                     objClaim.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
 
         End Select
