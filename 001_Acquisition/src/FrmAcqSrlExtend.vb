@@ -21,7 +21,7 @@ Public Class FrmAcqSrlExtend
             TabPage1.Controls.Add(objExtend)
             objExtend.Dock = DockStyle.Fill
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub TabControl1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles TabControl1.SelectedIndexChanged
@@ -40,7 +40,7 @@ Public Class FrmAcqSrlExtend
                     TabPage1.Controls.Add(objExtend)
                     objExtend.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
 
 
@@ -54,7 +54,7 @@ Public Class FrmAcqSrlExtend
                     TabPage3.Controls.Add(objWaitExtend)
                     objWaitExtend.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
             Case 2
                 Try
@@ -66,7 +66,7 @@ Public Class FrmAcqSrlExtend
                     TabPage2.Controls.Add(objMnExtend)
                     objMnExtend.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
             Case 3
                 Try
@@ -78,7 +78,7 @@ Public Class FrmAcqSrlExtend
                     TabPage4.Controls.Add(objExtendHistory)
                     objExtendHistory.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
             Case 4
                 Try
@@ -90,7 +90,7 @@ Public Class FrmAcqSrlExtend
                     TabPage5.Controls.Add(objCancelHistory)
                     objCancelHistory.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
         End Select
     End Sub
@@ -109,7 +109,7 @@ Public Class FrmAcqSrlExtend
             TabPage1.Controls.Add(objExtend)
             objExtend.Dock = DockStyle.Fill
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         Return Me
     End Function
