@@ -139,17 +139,17 @@ Public Class FrmAddRenewalDocNo
 
                 sUserID = dlg._ApproverID
                 txtApprover.Text = dlg._ApproverName
-            End If
 
-            If balanceTemp < amount Then
-                lblWarning.Visible = True
-            Else
-                lblWarning.Visible = False
+                If balanceTemp < amount Then
+                    lblWarning.Visible = True
+                Else
+                    lblWarning.Visible = False
+                End If
             End If
 
 
         Catch ex As Exception
-
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 3, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 #End Region
