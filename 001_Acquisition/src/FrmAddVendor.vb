@@ -134,6 +134,10 @@ Public Class FrmAddVendor
                 oTran = db.Conn.BeginTransaction
                 cmd.Transaction = oTran
                 Try
+                    ' The table stays locked until commit or rollback, so saves made at the same
+                    ' time run one after another and each computes its own VDID.
+                    cmd.CommandText = "LOCK TABLE LIB_ACQVENDOR IN EXCLUSIVE MODE"
+                    cmd.ExecuteNonQuery()
                     strSQL = "INSERT INTO LIB_ACQVENDOR(VDID,VDNAMETH, VDNAMEENG, VDADDRTH"
                     strSQL += " ,VDADDRENG, VDPROVINCE, VDCOUNTRY, VDPOSTCODE, VDTEL, VDFAX"
                     strSQL += " , VDUSERNAME, VDPASSWORD, VDLICENSE, VDMAIL, VDREGDATE, VDWEBSITE"
