@@ -114,6 +114,7 @@ Public Class FrmApprove
             Dim TRUN As OracleTransaction = DBExec.Conn.BeginTransaction
             CMD.Transaction = TRUN
             Try
+                ACQITEMAPVList = New ArrayList
                 For Each dgv_row As DataGridViewRow In dgvApprove.Rows
                     ' Only the exact text "0" takes the reject-all branch. Any other value goes
                     ' through the per-item loop, where cnt < qty decides each item.
@@ -122,18 +123,18 @@ Public Class FrmApprove
                         Dim Req_qty As Integer = CInt(dgv_row.Cells("Colqty").Value.ToString)
                         Dim cnt As Integer = 0
                         Dim ACQITEMDT As New DataTable
-                        ACQITEMAPVList = New ArrayList
+                        Dim RowItemList As New ArrayList
                         ' The filter uses the value unquoted, so it matches only while acqbibid is
                         ' numeric.
                         Dim UnitFilter As String = "acqbibid = " & dgv_row.Cells("Colacqbibid").Value.ToString & ""
                         Dim ResourceROW() As DataRow = ResourceDT.Select(UnitFilter)
                         ACQITEMDT = objApv.QueryBIBandITEMAPV(302, _APPORID, ResourceROW(0).Item("acqbibid").ToString, _UPID, CMD)
                         For a As Integer = 0 To ACQITEMDT.Rows.Count - 1
-                            ACQITEMAPVList.Add(ACQITEMDT.Rows(a).Item("acqitemid").ToString)
+                            RowItemList.Add(ACQITEMDT.Rows(a).Item("acqitemid").ToString)
                         Next
                         Dim dt As New DataTable
                         S_Itemid = ""
-                        For Each dgv_BibID As String In ACQITEMAPVList
+                        For Each dgv_BibID As String In RowItemList
                             ' Items of a row are approved in query order until cnt reaches the
                             ' approved quantity; the rest are rejected. With quantity 2 and three
                             ' items, two get APPROVEFLAG 1 and PROCESSID 304, and the third gets 0
@@ -216,6 +217,7 @@ Public Class FrmApprove
                                 CMD.Parameters.Clear()
                                 CMD.Parameters.Add(":itemid", dgv_BibID.ToString)
                                 CMD.ExecuteNonQuery()
+                                ACQITEMAPVList.Add(dgv_BibID.ToString)
                             Else
                                 strSQL = "update lib_acqitem set"
                                 strSQL += " APPROVEFLAG=0"
@@ -242,8 +244,8 @@ Public Class FrmApprove
                             ACQITEMNoAPVList.Add(ACQITEMDT.Rows(a).Item("acqitemid").ToString)
                         Next
                         F_Itemid = ""
-                        For Each str As String In ACQITEMNoAPVList
-                            F_Itemid += str.ToString & ","
+                        For a As Integer = 0 To ACQITEMDT.Rows.Count - 1
+                            F_Itemid += ACQITEMDT.Rows(a).Item("acqitemid").ToString & ","
                         Next
                         F_Itemid = Mid(F_Itemid, 1, Len(F_Itemid) - 1)
                         strSQL = "update lib_acqitem set"
