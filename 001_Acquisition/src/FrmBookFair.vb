@@ -37,6 +37,7 @@ Public Class FrmBookFair
             TabPage1.Controls.Add(objBF)
             objBF.Dock = DockStyle.Fill
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 
@@ -74,6 +75,7 @@ Public Class FrmBookFair
                     cmd.CommandText = strSQL
                     cmd.ExecuteNonQuery()
                     tx.Commit()
+                    result = True
                     DB.CloseConn(conn)
                     MessageBox.Show(getMessage("บันทึกข้อมูลเรียบร้อยแล้ว"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
@@ -249,6 +251,7 @@ Public Class FrmBookFair
                     TabPage1.Controls.Add(objBF)
                     objBF.Dock = DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 End Try
             ' Selecting the outer tab does not change TabControl2's index, so its handler does not
             ' fire. The first inner page is loaded here instead.
@@ -264,6 +267,7 @@ Public Class FrmBookFair
                     TabPage4.Controls.Add(objOrder)
                     objOrder.Dock = DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 End Try
             ' As with orders, the first receipt page is loaded here because TabControl3 raises no
             ' event when its outer tab is selected.
@@ -279,6 +283,7 @@ Public Class FrmBookFair
                     TabPage7.Controls.Add(objReceipt)
                     objReceipt.Dock = DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 End Try
         End Select
     End Sub
@@ -298,6 +303,7 @@ Public Class FrmBookFair
                     TabPage4.Controls.Add(objOrder)
                     objOrder.Dock = DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 End Try
             Case 1
                 Try
@@ -310,6 +316,7 @@ Public Class FrmBookFair
                     TabPage5.Controls.Add(objOrderDoc)
                     objOrderDoc.Dock = DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 End Try
         End Select
     End Sub
@@ -327,6 +334,7 @@ Public Class FrmBookFair
                     TabPage7.Controls.Add(objReceipt)
                     objReceipt.Dock = DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 End Try
             Case 1
                 Try
@@ -339,6 +347,7 @@ Public Class FrmBookFair
                     TabPage8.Controls.Add(objReceiptHistory)
                     objReceiptHistory.Dock = DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 End Try
         End Select
     End Sub
