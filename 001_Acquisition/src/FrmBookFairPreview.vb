@@ -160,6 +160,9 @@ Public Class FrmBookFairPreview
 
 
         Catch ex As Exception
+            saveFlag = False
+            tsbSave.Enabled = True
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 
@@ -270,7 +273,7 @@ Public Class FrmBookFairPreview
         Load_Data(pageNo, myDT)
     End Sub
 
-    Private Sub btnNext_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnLast.Click
+    Private Sub btnNext_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNext.Click
         pageNo += 1
         Load_Data(pageNo, myDT)
     End Sub
@@ -299,7 +302,7 @@ Public Class FrmBookFairPreview
         e.Handled = True
     End Sub
 
-    Private Sub btnLast_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNext.Click
+    Private Sub btnLast_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnLast.Click
         pageNo = pageCount - 1
         Load_Data(pageNo, myDT)
     End Sub
@@ -311,8 +314,12 @@ Public Class FrmBookFairPreview
     End Sub
     ' ##########################################################################################################
     Private Sub FrmBookFairPreview_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
-        ' This runs on every close, including the title bar, so the caller sees OK even when the
-        ' checks in btnClose_Click were bypassed.
-        DialogResult = DialogResult.OK
+        ' This runs on every close, including the title bar, so the caller sees OK only when the
+        ' data is verified and saved.
+        If verifyFlag AndAlso saveFlag Then
+            DialogResult = DialogResult.OK
+        Else
+            DialogResult = DialogResult.Cancel
+        End If
     End Sub
 End Class
