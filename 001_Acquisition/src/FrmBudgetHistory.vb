@@ -151,7 +151,7 @@ Public Class FrmBudgetHistory
                     ' order shifts these values.
                     dgvBudget.Rows.Add("", DocSearch.Item("ACQTSTDATE").ToString, _TSname, CDbl(DocSearch.Item("REALAMOUNT").ToString).ToString("#,##0.00"), CDbl(DocSearch.Item("REALBALANCE").ToString).ToString("#,##0.00"),
                         CDbl(DocSearch.Item("TEMPAMOUNT").ToString).ToString("#,##0.00"), CDbl(DocSearch.Item("TEMPBALANCE").ToString).ToString("#,##0.00"),
-                        DocSearch.Item("ACQTSTDOCNO").ToString, "", "", "", "", "", "", "", itemdt.Rows(0)("BIBID").ToString, itemdt.Rows(0)("ITEMID").ToString)
+                        DocSearch.Item("ACQTSTDOCNO").ToString, "", "", "", "", "", "", "", If(itemdt.Rows.Count > 0, itemdt.Rows(0)("BIBID").ToString, Nothing), If(itemdt.Rows.Count > 0, itemdt.Rows(0)("ITEMID").ToString, Nothing))
                 Else
                     ' Rows without an item leave ColBib and ColItem as Nothing.
                     dgvBudget.Rows.Add("", DocSearch.Item("ACQTSTDATE").ToString, _TSname, CDbl(DocSearch.Item("REALAMOUNT").ToString).ToString("#,##0.00"), CDbl(DocSearch.Item("REALBALANCE").ToString).ToString("#,##0.00"),
@@ -212,26 +212,32 @@ Public Class FrmBudgetHistory
                 ' Fills only the top half, so the column's own header text still shows below the
                 ' group label.
                 rect.Height = CInt(rect.Height / 2)
-                e.Graphics.FillRectangle(New SolidBrush(Me.dgvBudget.ColumnHeadersDefaultCellStyle.BackColor), rect)
-                Dim fmt As New StringFormat
-                fmt.Alignment = StringAlignment.Center
-                fmt.LineAlignment = StringAlignment.Center
+                Using bgBrush As New SolidBrush(Me.dgvBudget.ColumnHeadersDefaultCellStyle.BackColor)
+                    e.Graphics.FillRectangle(bgBrush, rect)
+                End Using
+                Using fmt As New StringFormat, fgBrush As New SolidBrush(Me.dgvBudget.ColumnHeadersDefaultCellStyle.ForeColor)
+                    fmt.Alignment = StringAlignment.Center
+                    fmt.LineAlignment = StringAlignment.Center
 
-                e.Graphics.DrawString(str(I), _
-                  Me.dgvBudget.ColumnHeadersDefaultCellStyle.Font, _
-                  New SolidBrush(Me.dgvBudget.ColumnHeadersDefaultCellStyle.ForeColor), rect, fmt)
-                Dim dline As New Pen(Me.dgvBudget.GridColor)
-                e.Graphics.DrawLine(dline, rect.X, rect.Height, rect.Width + rect.X, rect.Height)
-                ' Mono centres a header's text (BottomCenter is not kept), under the group label:
-                ' each of the two columns' own text is drawn again in the lower half.
-                For K As Integer = J To J + 1
-                    Dim cell As Rectangle = Me.dgvBudget.GetCellDisplayRectangle(K, -1, True)
-                    cell.Inflate(-1, 0)
-                    cell.Y += rect.Height + 1
-                    cell.Height -= rect.Height + 2
-                    e.Graphics.FillRectangle(New SolidBrush(Me.dgvBudget.ColumnHeadersDefaultCellStyle.BackColor), cell)
-                    e.Graphics.DrawString(Me.dgvBudget.Columns(K).HeaderText, Me.dgvBudget.ColumnHeadersDefaultCellStyle.Font, New SolidBrush(Me.dgvBudget.ColumnHeadersDefaultCellStyle.ForeColor), cell, fmt)
-                Next
+                    e.Graphics.DrawString(str(I), _
+                      Me.dgvBudget.ColumnHeadersDefaultCellStyle.Font, _
+                      fgBrush, rect, fmt)
+                    Using dline As New Pen(Me.dgvBudget.GridColor)
+                        e.Graphics.DrawLine(dline, rect.X, rect.Height, rect.Width + rect.X, rect.Height)
+                    End Using
+                    ' Mono centres a header's text (BottomCenter is not kept), under the group label:
+                    ' each of the two columns' own text is drawn again in the lower half.
+                    For K As Integer = J To J + 1
+                        Dim cell As Rectangle = Me.dgvBudget.GetCellDisplayRectangle(K, -1, True)
+                        cell.Inflate(-1, 0)
+                        cell.Y += rect.Height + 1
+                        cell.Height -= rect.Height + 2
+                        Using bgBrush As New SolidBrush(Me.dgvBudget.ColumnHeadersDefaultCellStyle.BackColor)
+                            e.Graphics.FillRectangle(bgBrush, cell)
+                        End Using
+                        e.Graphics.DrawString(Me.dgvBudget.Columns(K).HeaderText, Me.dgvBudget.ColumnHeadersDefaultCellStyle.Font, fgBrush, cell, fmt)
+                    Next
+                End Using
                 I += 1
             ElseIf J < 3 Or J = 7 Then
                 Dim rect As Rectangle = Me.dgvBudget.GetCellDisplayRectangle(J, -1, True)
@@ -239,13 +245,16 @@ Public Class FrmBudgetHistory
                 rect.Y += 1
                 rect.Width -= 2
                 rect.Height -= 2
-                e.Graphics.FillRectangle(New SolidBrush(Me.dgvBudget.ColumnHeadersDefaultCellStyle.BackColor), rect)
-                Dim fmt As New StringFormat
-                fmt.Alignment = StringAlignment.Center
-                fmt.LineAlignment = StringAlignment.Center
-                e.Graphics.DrawString(Me.dgvBudget.Columns(J).HeaderText, _
-                  Me.dgvBudget.ColumnHeadersDefaultCellStyle.Font, _
-                  New SolidBrush(Me.dgvBudget.ColumnHeadersDefaultCellStyle.ForeColor), rect, fmt)
+                Using bgBrush As New SolidBrush(Me.dgvBudget.ColumnHeadersDefaultCellStyle.BackColor)
+                    e.Graphics.FillRectangle(bgBrush, rect)
+                End Using
+                Using fmt As New StringFormat, fgBrush As New SolidBrush(Me.dgvBudget.ColumnHeadersDefaultCellStyle.ForeColor)
+                    fmt.Alignment = StringAlignment.Center
+                    fmt.LineAlignment = StringAlignment.Center
+                    e.Graphics.DrawString(Me.dgvBudget.Columns(J).HeaderText, _
+                      Me.dgvBudget.ColumnHeadersDefaultCellStyle.Font, _
+                      fgBrush, rect, fmt)
+                End Using
             End If
         Next
 
