@@ -19,6 +19,7 @@ Public Class FrmBudgetReport
             Me.TabPage1.Controls.Add(objUcBudget)
             objUcBudget.Dock = DockStyle.Fill
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Sub TabControl1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles TabControl1.SelectedIndexChanged
@@ -37,6 +38,7 @@ Public Class FrmBudgetReport
                     Me.TabPage1.Controls.Add(objUcBudget)
                     objUcBudget.Dock = DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Case 1
                 Try
@@ -48,6 +50,7 @@ Public Class FrmBudgetReport
                     Me.TabPage4.Controls.Add(objUcUseBudget)
                     objUcUseBudget.Dock = DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Case 2
                 Try
@@ -59,6 +62,7 @@ Public Class FrmBudgetReport
                     Me.TabPage2.Controls.Add(objUcTransfer)
                     objUcTransfer.Dock = DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Case 3
                 Try
@@ -70,6 +74,7 @@ Public Class FrmBudgetReport
                     Me.TabPage3.Controls.Add(objUcBorrowing)
                     objUcBorrowing.Dock = DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
         End Select
