@@ -32,6 +32,7 @@ Public Class FrmClaim
             TabPage1.Controls.Add(ucResource)
             ucResource.Dock = DockStyle.Fill
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
@@ -79,6 +80,7 @@ Public Class FrmClaim
                     TabPage3.Controls.Add(ucResource)
                     ucResource.Dock = DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
         End Select
