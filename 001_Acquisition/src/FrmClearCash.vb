@@ -412,10 +412,11 @@ Public Class FrmClearCash
                 End If
             Else
                 ' An empty fee counts as zero and txtUse falls back to the item total. lblResult
-                ' and txtClear are not recalculated in this branch.
+                ' and txtClear are then recalculated as for a typed fee.
                 txtFee.Text = "0.00"
                 clearCash = CDbl(sum + CDbl(txtFee.Text))
                 txtUse.Text = CDbl(clearCash).ToString("#,##0.00")
+                txtFee_Leave(sender, e)
             End If
 
 
