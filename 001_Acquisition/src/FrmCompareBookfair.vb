@@ -529,7 +529,7 @@ Public Class FrmCompareBookfair
                 strSQL &= " bib.publisherid,"
                 strSQL &= " bib.systemrequire,bib.mediatype"
 
-                strSQL &= "   order by pr.weight ,  bib.title "
+                strSQL &= "   order by min(pr.weight) ,  bib.title "
 
             Else
                 strSQL = "select bib.acqbibid,"
@@ -632,7 +632,7 @@ Public Class FrmCompareBookfair
                 strSQL &= " bib.publisherid,"
                 strSQL &= " bib.systemrequire,bib.mediatype"
 
-                strSQL &= "   order by pr.weight ,  bib.title "
+                strSQL &= "   order by min(pr.weight) ,  bib.title "
             End If
 
            
@@ -653,7 +653,7 @@ Public Class FrmCompareBookfair
 
     Private Sub dgvItem_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvItem.CellClick
 
-        If e.ColumnIndex = 14 Then
+        If e.ColumnIndex = 14 AndAlso e.RowIndex >= 0 Then
             If MessageBox.Show(String.Format("ยืนยันการจัดซื้อจากร้าน : {0} หรือไม่ ", dgvItem.CurrentRow.Cells("Colbookshop").Value.ToString()), "", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.Yes Then
                 Dim qty As Integer = dgvItem.CurrentRow.Cells("Colqty").Value.ToString()
                 Dim dt = New DataTable
