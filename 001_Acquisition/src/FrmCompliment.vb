@@ -24,7 +24,7 @@ Public Class FrmCompliment
             TabPage5.Controls.Add(objComplimentResource)
             objComplimentResource.Dock = DockStyle.Fill
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -54,13 +54,14 @@ Public Class FrmCompliment
                         ' dispose it. Dispose releases it before a new one replaces it.
                         TabPage5.Controls.Clear()
                         objComplimentResource.Dispose()
+                        objComplimentResource = Nothing
                     End If
                     ' A new instance each time means the tab never keeps earlier state.
                     objComplimentResource = New UcComplimentResource
                     TabPage5.Controls.Add(objComplimentResource)
                     objComplimentResource.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
             Case 1
                 Try
@@ -72,7 +73,7 @@ Public Class FrmCompliment
                     TabPage1.Controls.Add(objComplimentDocument)
                     objComplimentDocument.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
             Case 2
                 Try
