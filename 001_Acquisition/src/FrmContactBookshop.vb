@@ -184,7 +184,7 @@ Public Class FrmContactBookshop
                 For Each vd As String In VDList
                     Dim quodt As New DataTable
                     If (LocalSettings.Default.SysCulture.ToString = "en") Then
-                        quodt = objDoc.GetDocument("quotationbookfair", "quo-EN", True, Me._ACQBIBID, vd.ToString, 0, txtPosition.Text, acqSort.Defaultvalue)
+                        quodt = objDoc.GetDocument("quotationbookfair", "quo-EN", True, Me._ACQBIBID, vd.ToString, 0, txtQuoNo.Text, acqSort.Defaultvalue)
                     Else
                         quodt = objDoc.GetDocument("quotationbookfair", "quo-TH", True, Me._ACQBIBID, vd.ToString, 0, txtQuoNo.Text, acqSort.Defaultvalue)
                     End If
@@ -199,6 +199,7 @@ Public Class FrmContactBookshop
                     Dim view As New FrmShowDocument(quodt, FrmShowDocument.Doc.quobookfair)
                     If view.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     End If
+                    view.Dispose()
 
                 Next
 
