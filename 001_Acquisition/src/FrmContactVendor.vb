@@ -351,6 +351,7 @@ Public Class FrmContactVendor
                         strSQL &= " where qtid=" & QTID
                         dbExec.Execute(strSQL)
                     End If
+                    frmshowDoc.Dispose()
                     Me.Cursor = Cursors.Default
                 ElseIf rdbEmail.Checked Then
                     Me.Cursor = Cursors.WaitCursor
@@ -367,6 +368,7 @@ Public Class FrmContactVendor
                         strSQL &= " where qtid=" & QTID
                         dbExec.Execute(strSQL)
                     End If
+                    frmShowEmail.Dispose()
                     Me.Cursor = Cursors.Default
                 End If
             Next
@@ -376,6 +378,8 @@ Public Class FrmContactVendor
             dbExec.Execute(strSQL)
             Return True
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return False
         Finally
             dbExec.CloseConn(Nothing)
@@ -462,8 +466,8 @@ Public Class FrmContactVendor
 
     Private Sub dtpEnd_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpEnd.ValueChanged
         If DocDt Is Nothing OrElse DocDt.Rows.Count = 0 Then Exit Sub
-        txtTitle.Text = DocDt.Rows(0).Item("SUBJECT").ToString.Replace("[DUEDATE]", objClass.ConvertLongDate(dtpEnd.Value.ToString("yyyyMMdd")))
-        txtBody.Text = DocDt.Rows(0).Item("BODY").ToString.Replace("[DUEDATE]", objClass.ConvertLongDate(dtpEnd.Value.ToString("yyyyMMdd")))
+        txtTitle.Text = Regex.Replace(DocDt.Rows(0).Item("SUBJECT").ToString.Replace("[DUEDATE]", objClass.ConvertLongDate(dtpEnd.Value.ToString("yyyyMMdd"))), "<[^>]*>", vbNewLine)
+        txtBody.Text = Regex.Replace(DocDt.Rows(0).Item("BODY").ToString.Replace("[DUEDATE]", objClass.ConvertLongDate(dtpEnd.Value.ToString("yyyyMMdd"))), "<[^>]*>", vbNewLine)
     End Sub
 
     Private Sub dgvVendor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvVendor.Click
