@@ -219,9 +219,8 @@ Public Class FrmCreateBibForUser
                     Dim db As New DbExecute
                     MessageBox.Show(getMessage("บันทึกข้อมูลเรียบร้อยแล้ว"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Dim docid As String = ""
-                    'Query Max docid
-                    strSQL = "select max(docid) as docid from lib_acqreportdoc"
-                    docid = db.GetResult(strSQL)
+                    'Use the docid just inserted
+                    docid = txtDocid.Text
                     If db.GetError = "" Then
                         Me.Cursor = Cursors.WaitCursor
                         Dim dt As New DataTable
@@ -271,6 +270,7 @@ Public Class FrmCreateBibForUser
                     End If
                 End If
             Catch ex As Exception
+                Me.Cursor = Cursors.Default
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 4, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End Try
 
