@@ -40,7 +40,7 @@ Partial Public Class ACQ_RECORD
                     FROM
                         lib_acqrecord
                     WHERE
-                        ACQRECID in ({0})", ACQRECID)
+                        ACQRECID in ({0})", IdList(ACQRECID))
             Result = objDB.GetResult(StrSQL)
         Catch ex As Exception
             _GETError = objDB.GetError
@@ -394,7 +394,7 @@ Partial Public Class ACQ_RECORD
 
                         GROUP BY
                             rc.unitid, ru.UNITCODE,ru.UNITNAME,bd.BUDGETNAME
-                            order by bd.BUDGETNAME ASC", ACQRECIDs)
+                            order by bd.BUDGETNAME ASC", IdList(ACQRECIDs))
             Data = objDB.GetRows(StrSQL)
             Result = "Success"
         Catch ex As Exception
