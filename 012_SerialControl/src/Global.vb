@@ -146,7 +146,7 @@ Module SrlGlobalFuction
             ret = MatType.MANUS
         ElseIf Regex.IsMatch(leader06, "[a]", RegexOptions.IgnoreCase) = True AndAlso Regex.IsMatch(leader07, "[acdm]", RegexOptions.IgnoreCase) = True Then
             '圖書
-            ret = MatType.MANUS
+            ret = MatType.BOOK
         ElseIf Regex.IsMatch(leader06, "[a]", RegexOptions.IgnoreCase) = True AndAlso Regex.IsMatch(leader07, "[bis]", RegexOptions.IgnoreCase) = True Then
             '期刊
             ret = MatType.SERIAL
