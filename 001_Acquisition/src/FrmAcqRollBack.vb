@@ -263,7 +263,11 @@ Public Class FrmAcqRollBack
                                     End If
 
                                 Else
-                                    strSQL &= String.Format("{0} = ''", u)
+                                    If u = "name" Then
+                                        strSQL &= "title = ''"
+                                    Else
+                                        strSQL &= String.Format("{0} = ''", u)
+                                    End If
 
                                 End If
 
@@ -414,7 +418,11 @@ Public Class FrmAcqRollBack
                                 End If
 
                             Else
-                                strSQL &= String.Format("{0} = ''", u)
+                                If u = "name" Then
+                                    strSQL &= "title = ''"
+                                Else
+                                    strSQL &= String.Format("{0} = ''", u)
+                                End If
 
                             End If
 
