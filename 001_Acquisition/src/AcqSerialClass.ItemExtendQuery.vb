@@ -112,7 +112,7 @@ Partial Public Class AcqSerialClass
                     Case 0
                         strSQL &= " and lower(bib.title) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                     Case 1
-                        strSQL &= " and bib.isbn like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
+                        strSQL &= " and lower(bib.isbn) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                     Case 2
                         strSQL &= " and lower(nvl(v.vdnameth,v.vdnameeng)) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                 End Select
@@ -239,7 +239,7 @@ Partial Public Class AcqSerialClass
                     Case 0
                         strSQL &= " and lower(bib.title) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                     Case 1
-                        strSQL &= " and bib.isbn like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
+                        strSQL &= " and lower(bib.isbn) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                     Case 2
                         strSQL &= " and lower(nvl(v.vdnameth,v.vdnameeng)) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                 End Select

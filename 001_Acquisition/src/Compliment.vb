@@ -46,7 +46,7 @@ Public Class Compliment
                         Case 1
                             strSQL &= " and lower(a.sgauthor) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                         Case 2
-                            strSQL &= " and bib.isbn like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
+                            strSQL &= " and lower(bib.isbn) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                     End Select
                 End If
                 strSQL &= " order by weight, a.sgtitle desc"
@@ -79,7 +79,7 @@ Public Class Compliment
                         Case 1
                             strSQL &= " and lower(a.sgauthor) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                         Case 2
-                            strSQL &= " and bib.isbn like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
+                            strSQL &= " and lower(bib.isbn) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                     End Select
                 End If
                 strSQL &= " order by weight, a.sgtitle desc"

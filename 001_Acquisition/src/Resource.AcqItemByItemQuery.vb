@@ -105,7 +105,7 @@ Partial Public Class Resource
                             strSQL &= " and lower(bib.author) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                         Case 2  ' isbn / issn
 
-                            strSQL &= " and bib.isbn like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
+                            strSQL &= " and lower(bib.isbn) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                         Case 3  ' publisher
                             ' The publisher search tries the Thai vendor name first in both
                             ' branches, while the displayed publisher in this branch prefers the
@@ -213,7 +213,7 @@ Partial Public Class Resource
                         Case 1  ' author
                             strSQL &= " and lower(bib.author) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                         Case 2  ' isbn / issn
-                            strSQL &= " and bib.isbn like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
+                            strSQL &= " and lower(bib.isbn) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                         Case 3  ' publisher
                             strSQL &= " and lower(nvl(v.vdnameth,v.vdnameeng)) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                     End Select

@@ -108,7 +108,7 @@ Partial Public Class Resource
                         Case 1
                             strSQL &= " and lower(bib.author) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                         Case 2
-                            strSQL &= " and bib.isbn like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
+                            strSQL &= " and lower(bib.isbn) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                         Case 3
                             ' Search matches the Thai-first publisher name, while the publisher
                             ' column in this branch shows the English-first name.
@@ -231,7 +231,7 @@ Partial Public Class Resource
                         Case 1
                             strSQL &= " and lower(bib.author) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                         Case 2
-                            strSQL &= " and bib.isbn like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
+                            strSQL &= " and lower(bib.isbn) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                         Case 3
                             strSQL &= " and lower(nvl(v.vdnameth,v.vdnameeng)) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                     End Select

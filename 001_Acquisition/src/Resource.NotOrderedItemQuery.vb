@@ -87,7 +87,7 @@ Partial Public Class Resource
                         Case 1
                             strSQL &= " and lower(bib.author) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                         Case 2
-                            strSQL &= " and bib.isbn like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
+                            strSQL &= " and lower(bib.isbn) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                         Case 3
                             strSQL &= " and lower(nvl(v.vdnameeng,v.vdnameth)) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                     End Select
@@ -150,7 +150,7 @@ Partial Public Class Resource
                         Case 1
                             strSQL &= " and lower(bib.author) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                         Case 2
-                            strSQL &= " and bib.isbn like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
+                            strSQL &= " and lower(bib.isbn) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                         Case 3
                             strSQL &= " and lower(nvl(v.vdnameth,v.vdnameeng)) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                     End Select

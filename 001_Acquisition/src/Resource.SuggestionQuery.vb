@@ -104,7 +104,7 @@ Partial Public Class Resource
                             'isbn
                         Case 2
                             ' Here lower applies only to the pattern, not to the column.
-                            strSQL += " and a.sgisbn like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
+                            strSQL += " and lower(a.sgisbn) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                             'publisher
                         Case 3
                             ' The publisher search tries the Thai name first in both branches, so
@@ -221,7 +221,7 @@ Partial Public Class Resource
                             strSQL += " and lower(a.sgauthor) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                             'isbn
                         Case 2
-                            strSQL += " and a.sgisbn like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
+                            strSQL += " and lower(a.sgisbn) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
                             'publisher
                         Case 3
                             strSQL += " and lower(nvl(b.vdnameth,b.vdnameeng)) like lower('%" & objClass.ReTextToInsert(keyword) & "%') "
