@@ -4,6 +4,7 @@ Partial Public Class AcqSerialClass
         ' The number of days before a subscription's end date at which it becomes due. It is
         ' written straight into the date condition below.
         Dim extendDays As Integer = GetExtendPolicy()
+        Dim Serverdate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True)
         Dim data As New DataTable
         Dim db As New BelsaVik.Database.DbExecute
         ' "99999" means every status and "9999" means no location, member or unit filter. Any
