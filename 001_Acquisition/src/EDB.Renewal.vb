@@ -304,7 +304,7 @@ Partial Public Class EDB
                             dtTemp.Rows(i).Item("Complete") = My.Resources.Incomplete16
                             dtTemp.Rows(i).Item("ToolTip") = "No"
                             sComment = "-ไม่ระบุตัวแทนจำหน่าย"
-                        ElseIf CDbl(dtTemp.Rows(i).Item("EDBPRICE").ToString) = 0 Then
+                        ElseIf dtTemp.Rows(i).Item("EDBPRICE").ToString.Trim.Length = 0 OrElse CDbl(dtTemp.Rows(i).Item("EDBPRICE").ToString) = 0 Then
                             dtTemp.Rows(i).Item("Complete") = My.Resources.Incomplete16
                             dtTemp.Rows(i).Item("ToolTip") = "No"
                             sComment = "-ไม่ระบุราคา"
