@@ -213,16 +213,7 @@ Public Class DlgAddAcqHistory
                             ' was taken from each budget.
                             rList.Add(.Rows(j)("acqitemid").ToString)
 
-                            Dim invid As String = ""
-
-                            strSQL = "select max(INVID) as invid from lib_acqinvoice"
-                            objCommand.CommandText = strSQL
-                            objReader = objCommand.ExecuteReader
-                            If objReader.HasRows Then
-                                objReader.Read()
-                                invid = objReader.Item("invid").ToString
-                            End If
-                            objReader.Close()
+                            Dim invid As String = invoiceID
 
                             'บันทึก Examine
                             strSQL = "insert into lib_acqexamine(EXCDATE,EXCTIME,STATUS,INVID,ACQITEMID,NOTE,"

@@ -60,17 +60,9 @@ Partial Public Class UcNoReceiptOrder
                 Else
                     ExecuteBound(cmd, strSQL, txtINVCode.Text, dtpINVDate.Value.ToString("yyyMMdd"), cmbVendor.SelectedValue.ToString)
                 End If
-                ' newid is the largest INVID after the insert. The examine rows below reference
-                ' it, not newinvoiceid.
-                Dim newid As String = ""
-                strSQL = "select max(INVID) as invid from lib_acqinvoice"
-                cmd.CommandText = strSQL
-                Dim dr As OracleDataReader = cmd.ExecuteReader
-                If dr.HasRows Then
-                    dr.Read()
-                    newid = dr("invid").ToString
-                End If
-                dr.Close()
+                ' The examine rows below reference the invoice just inserted.
+                Dim newid As String = newinvoiceid
+                Dim dr As OracleDataReader
                 '---------จบการเพิ่ม invoice------------------------------------------------------------------
                 For Each drow As DataGridViewRow In DgvReceipt.Rows 'วน gird ละ 1 title(bib)
                     If drow.Cells("Colcheck1").Value Then

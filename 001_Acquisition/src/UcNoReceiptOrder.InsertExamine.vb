@@ -29,15 +29,8 @@ Partial Public Class UcNoReceiptOrder
                 cmd.Parameters.Add(New OracleParameter("VDID", cmbVendor.SelectedValue.ToString))
                 cmd.ExecuteNonQuery()
                 cmd.Parameters.Clear()
-                Dim INVID As String = ""
-                strSQL = "select max(INVID) as invid from lib_acqinvoice"
-                cmd.CommandText = strSQL
-                Dim dr As OracleDataReader = cmd.ExecuteReader
-                If dr.HasRows Then
-                    dr.Read()
-                    INVID = dr("invid").ToString()
-                End If
-                dr.Close()
+                Dim INVID As String = invoiceid
+                Dim dr As OracleDataReader
                 For Each dgvRow As DataGridViewRow In DgvReceipt.Rows
                     If CBool(dgvRow.Cells("Colcheck1").Value) Then
                         Dim Filter1 As String = ""
