@@ -1454,81 +1454,81 @@ Public Class DlgWebSuggestion
             Dim Filters() As String = Filter.Split(ChrW(19))
 
             For Each filterList As String In Filters
+                Dim key As String = filterList.Split(ChrW(18))(0)
 
-                ' Keys are matched by substring with InStr, so a new key whose name contains an
-                ' existing one would set both.
-                If InStr(filterList, "Title") > 0 Then
+                ' Keys are matched exactly against the text before the first ChrW(18).
+                If key = "Title" Then
                     Dim C_Values() As String = filterList.Split(ChrW(18))
                     C_Title = C_Values(1)
                 End If
 
-                If InStr(filterList, "Author") > 0 Then
+                If key = "Author" Then
                     Dim C_Values() As String = filterList.Split(ChrW(18))
                     C_Author = C_Values(1)
                 End If
 
-                If InStr(filterList, "ISN") > 0 Then
+                If key = "ISN" Then
                     Dim C_Values() As String = filterList.Split(ChrW(18))
                     C_ISN = C_Values(1)
                 End If
 
-                If InStr(filterList, "CreateDate") > 0 Then
+                If key = "CreateDate" Then
                     Dim C_Values() As String = filterList.Split(ChrW(18))
                     C_CreateDateStart = C_Values(1)
                     C_CreateDateEnd = C_Values(2)
                 End If
 
-                If InStr(filterList, "Complete") > 0 Then
+                If key = "Complete" Then
                     Dim C_Values() As String = filterList.Split(ChrW(18))
                     C_Complete = C_Values(1)
                 End If
 
-                If InStr(filterList, "BudgetID") > 0 Then
+                If key = "BudgetID" Then
                     Dim C_Values() As String = filterList.Split(ChrW(18))
                     C_BudgetId = C_Values(1)
                 End If
 
-                If InStr(filterList, "UnitID") > 0 Then
+                If key = "UnitID" Then
                     Dim C_Values() As String = filterList.Split(ChrW(18))
                     C_UnitID = C_Values(1)
                 End If
 
-                If InStr(filterList, "SetType") > 0 Then
+                If key = "SetType" Then
                     Dim C_Values() As String = filterList.Split(ChrW(18))
                     C_SetTypeID = C_Values(1)
                 End If
 
-                If InStr(filterList, "Location") > 0 Then
+                If key = "Location" Then
                     Dim C_Values() As String = filterList.Split(ChrW(18))
                     C_LocationID = C_Values(1)
                 End If
 
-                If InStr(filterList, "Langcode") > 0 Then
+                If key = "Langcode" Then
                     Dim C_Values() As String = filterList.Split(ChrW(18))
                     C_Langcode_ID = C_Values(1)
                 End If
 
-                If InStr(filterList, "CreateOfficer") > 0 Then
+                If key = "CreateOfficer" Then
                     Dim C_Values() As String = filterList.Split(ChrW(18))
                     C_CreateOfficer = C_Values(1)
                 End If
 
-                If InStr(filterList, "Process") > 0 Then
+                If key = "Process" Then
                     Dim C_Values() As String = filterList.Split(ChrW(18))
                     C_Process = C_Values(1)
                 End If
 
-                If InStr(filterList, "Vendor") > 0 Then
+                If key = "Vendor" Then
                     Dim C_Values() As String = filterList.Split(ChrW(18))
                     C_Vendor = C_Values(1)
                 End If
 
-                If InStr(filterList, "Publisher") > 0 Then
+                If key = "Publisher" Then
                     Dim C_Values() As String = filterList.Split(ChrW(18))
                     C_Publisher = C_Values(1)
                 End If
 
-                If InStr(filterList, "SuggestionPerson") > 0 Then
+                If key = "SuggestionPerson" Then
                     Dim C_Values() As String = filterList.Split(ChrW(18))
                     C_SuggestionPerson = C_Values(1)
                 End If

@@ -70,77 +70,78 @@ Partial Public Class frmFastAcqNew
         Dim ValueGridFilter As String = ValueGrobal.GetFilter
         ' Criteria are separated by Chr(19) and each criterion's fields by Chr(18), with the value
         ' at index 1. For example, "Title" Chr(18) "abc" becomes TITLE Like '%abc%'. A criterion
-        ' name is matched anywhere in its segment, not only as a prefix.
+        ' name is matched against the field before the first Chr(18).
         Dim words As String() = ValueGridFilter.Split(New Char() {Chr(19)})
         For Each word As String In words
-            If (InStr(word, "Title") > 0) Then
+            Dim key As String = word.Split(New Char() {Chr(18)})(0)
+            If (key = "Title") Then
                 Dim FilterList As String() = word.Split(New Char() {Chr(18)})
                 TitleFilter = FilterList(1)
             End If
-            If (InStr(word, "Author") > 0) Then
+            If (key = "Author") Then
                 Dim FilterList As String() = word.Split(New Char() {Chr(18)})
                 AuthorFilter = FilterList(1)
             End If
-            If (InStr(word, "ISN") > 0) Then
+            If (key = "ISN") Then
                 Dim FilterList As String() = word.Split(New Char() {Chr(18)})
                 ISNFilter = FilterList(1)
             End If
             ' The date criterion needs three fields, from at index 1 and to at index 2. A segment
             ' with fewer fields throws IndexOutOfRangeException here.
-            If (InStr(word, "CreateDate") > 0) Then
+            If (key = "CreateDate") Then
                 Dim FilterList As String() = word.Split(New Char() {Chr(18)})
                 CreateDateFromFilter = FilterList(1)
                 CreateDateToFilter = FilterList(2)
             End If
-            If (InStr(word, "Complete") > 0) Then
+            If (key = "Complete") Then
                 Dim FilterList As String() = word.Split(New Char() {Chr(18)})
                 CompleteFlagFilter = FilterList(1)
             End If
-            If (InStr(word, "BudgetID") > 0) Then
+            If (key = "BudgetID") Then
                 Dim FilterList As String() = word.Split(New Char() {Chr(18)})
                 BudgetIDFilter = FilterList(1)
             End If
-            If (InStr(word, "UnitID") > 0) Then
+            If (key = "UnitID") Then
                 Dim FilterList As String() = word.Split(New Char() {Chr(18)})
                 UnitFilter = FilterList(1)
             End If
-            If (InStr(word, "SetType") > 0) Then
+            If (key = "SetType") Then
                 Dim FilterList As String() = word.Split(New Char() {Chr(18)})
                 SetTypeFilter = FilterList(1)
             End If
-            If (InStr(word, "Location") > 0) Then
+            If (key = "Location") Then
                 Dim FilterList As String() = word.Split(New Char() {Chr(18)})
                 LocationFilter = FilterList(1)
             End If
-            If (InStr(word, "Langcode") > 0) Then
+            If (key = "Langcode") Then
                 Dim FilterList As String() = word.Split(New Char() {Chr(18)})
                 LangFilter = FilterList(1)
             End If
-            If (InStr(word, "CreateOfficer") > 0) Then
+            If (key = "CreateOfficer") Then
                 Dim FilterList As String() = word.Split(New Char() {Chr(18)})
                 CreateOfficerFilter = FilterList(1)
             End If
-            If (InStr(word, "Process") > 0) Then
+            If (key = "Process") Then
                 Dim FilterList As String() = word.Split(New Char() {Chr(18)})
                 ProcessFilter = FilterList(1)
             End If
-            If (InStr(word, "Vendor") > 0) Then
+            If (key = "Vendor") Then
                 Dim FilterList As String() = word.Split(New Char() {Chr(18)})
                 VendorFilter = FilterList(1)
             End If
-            If (InStr(word, "Publisher") > 0) Then
+            If (key = "Publisher") Then
                 Dim FilterList As String() = word.Split(New Char() {Chr(18)})
                 PublisherFilter = FilterList(1)
             End If
-            If (InStr(word, "SuggestionPerson") > 0) Then
+            If (key = "SuggestionPerson") Then
                 Dim FilterList As String() = word.Split(New Char() {Chr(18)})
                 UserNameFilter = FilterList(1)
             End If
-            If (InStr(word, "ONUM") > 0) Then
+            If (key = "ONUM") Then
                 Dim FilterList As String() = word.Split(New Char() {Chr(18)})
                 ONumFilter = FilterList(1)
             End If
-            If (InStr(word, "INUM") > 0) Then
+            If (key = "INUM") Then
                 Dim FilterList As String() = word.Split(New Char() {Chr(18)})
                 INumFilter = FilterList(1)
             End If

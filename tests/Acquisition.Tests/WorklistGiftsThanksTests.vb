@@ -126,6 +126,24 @@ Public Class WorklistGiftsThanksTests
         form.Close()
     End Sub
 
+    <Fact>
+    Public Sub A04_WorklistFilteredByATitleThatNamesAnotherCriterion()
+        Dim form = Open("FastACQDash")
+        Dim made = Run("OK", Sub() Session.Raise(form, "tsNew_Click", Nothing, EventArgs.Empty),
+            New Dictionary(Of String, Action(Of Form)) From {{"DlgCreateRecord", NewRecord("Process and Vendor Management", "9789740000059", "1")}, {"DlgSelectBudgetUnit", UnitOne}})
+        ' The title typed into the filter is the title's criterion alone.
+        Dim filter = New Dictionary(Of String, Action(Of Form)) From {{"DlgFilterSearch", Sub(d)
+                                                                                             Session.Find(Of TextBox)(d, "tbTitle").Text = "Process and Vendor"
+                                                                                             Session.Raise(d, "btFilterSearch_Click", Nothing, EventArgs.Empty)
+                                                                                         End Sub}}
+        Dim asked = Run("OK", Sub() Session.Raise(form, "tsbSort_Click", Nothing, EventArgs.Empty), filter)
+        Dim grid = Field(Of DataGridView)(form, "dgvProcurement")
+        Dim titles = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("ColTitle").Value)).ToList
+        Session.Raise(form, "tsbRefresh_Click", Nothing, EventArgs.Empty)
+        form.Close()
+        Assert.True(titles.SequenceEqual({"Process and Vendor Management"}), String.Join(" | ", made.Concat(asked).Concat(titles)))
+    End Sub
+
     ''' <summary>Fills the gift dialog's book with the title from donor 3; its first Save has no donor.</summary>
     Private Shared Function NewGift(title As String) As Action(Of Form)
         Return Sub(d)
