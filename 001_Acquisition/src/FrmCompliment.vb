@@ -68,6 +68,7 @@ Public Class FrmCompliment
                     If Not objComplimentDocument Is Nothing Then
                         TabPage1.Controls.Clear()
                         objComplimentDocument.Dispose()
+                        objComplimentDocument = Nothing
                     End If
                     objComplimentDocument = New UcComplimentDocument
                     TabPage1.Controls.Add(objComplimentDocument)
@@ -80,12 +81,13 @@ Public Class FrmCompliment
                     If Not objComplimentReceipt Is Nothing Then
                         TabPage3.Controls.Clear()
                         objComplimentReceipt.Dispose()
+                        objComplimentReceipt = Nothing
                     End If
                     objComplimentReceipt = New UcComplimentReceipt
                     TabPage3.Controls.Add(objComplimentReceipt)
                     objComplimentReceipt.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
             Case 3
 
@@ -93,12 +95,13 @@ Public Class FrmCompliment
                     If Not objComplimentHis Is Nothing Then
                         TabPage2.Controls.Clear()
                         objComplimentHis.Dispose()
+                        objComplimentHis = Nothing
                     End If
                     objComplimentHis = New UcComplimentHistory
                     TabPage2.Controls.Add(objComplimentHis)
                     objComplimentHis.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
         End Select
     End Sub
