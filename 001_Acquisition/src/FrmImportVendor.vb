@@ -146,6 +146,10 @@ Public Class FrmImportVendor
                 Dim oCmd = DC.Conn.CreateCommand, m_tran = DC.Conn.BeginTransaction
                 oCmd.Transaction = m_tran
                 Try
+                    ' The table stays locked until commit or rollback, so saves made at the same
+                    ' time run one after another and each computes its own VDID.
+                    oCmd.CommandText = "LOCK TABLE LIB_ACQVENDOR IN EXCLUSIVE MODE"
+                    oCmd.ExecuteNonQuery()
                     strSQL = "insert into lib_acqvendor(VDID,VDNAMETH, VDNAMEENG, VDADDRTH"
                     strSQL &= " ,VDADDRENG, VDPROVINCE, VDCOUNTRY, VDPOSTCODE, VDTEL, VDFAX"
                     strSQL &= " , VDUSERNAME, VDPASSWORD, VDLICENSE, VDMAIL, VDREGDATE, VDWEBSITE"
