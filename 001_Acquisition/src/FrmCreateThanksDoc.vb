@@ -193,7 +193,7 @@ Public Class FrmCreateThanksDoc
     'Insert Data
     Private Function Insert_AcqItem() As Boolean
         Dim isview As Boolean = False
-        Dim tmpDateTime As String = GetServerDateTime("yyyyMMddhhmmss.ff1", False)
+        Dim tmpDateTime As String = GetServerDateTime("yyyyMMddhh24miss.ff1", False)
         Dim tmpTransID As String = GetServerDateTime("yyMMdd", False)
         Dim tmpDate() As String = GetServerDateTime("yyyyMMdd hhmmss", True).Split(" "c)
         Dim ACQBIBID As String = "", bibid As String = "", MATTYPEID As String = "", BIBITEMID As String = ""

@@ -43,7 +43,7 @@ Partial Public Class Resource
         Dim _flagIsIDX As Boolean = False
         ' Timestamps are read once per call, so every copy in the loop gets the same check date,
         ' year stamp and creation date and time.
-        Dim _chkdate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False)
+        Dim _chkdate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
         Dim _USEYEAR As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd", False)
         ' The "yyyyMMdd hhmmss" format holds one space, so Split gives two parts: (0) the date and
         ' (1) the time.
@@ -216,7 +216,7 @@ Partial Public Class Resource
         Dim _acqbibid As String = ""
         Dim _acqitemid As String = ""
         Dim _flagIsIDX As Boolean = False
-        Dim _chkdate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False)
+        Dim _chkdate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
         Dim _USEYEAR As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd", False)
         Dim _crtime As String() = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" ")
         Dim db As New BelsaVik.Database.DbExecute

@@ -29,7 +29,7 @@ Partial Public Class UcThanksResource
         Dim itemid As Integer = -1
         Dim hasItemid As Boolean = False
 
-        Dim sysdateFULL As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False)
+        Dim sysdateFULL As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
         Dim sysdateYY As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd", False)
         Dim sysdate() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" "c)
         Me.Cursor = Cursors.WaitCursor
@@ -167,7 +167,7 @@ Partial Public Class UcThanksResource
     Private Function Insert_AcqItem() As Boolean
         Dim itemid As Integer = -1
         Dim hasItemid As Boolean = False
-        Dim sysdateFULL As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False)
+        Dim sysdateFULL As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
         Dim sysdateYY As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd", False)
         Dim sysdate() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" "c)
 
