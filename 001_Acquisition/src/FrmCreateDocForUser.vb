@@ -209,8 +209,7 @@ Public Class FrmCreateDocForUser
                     Dim db As New DbExecute
                     MessageBox.Show(getMessage("บันทึกข้อมูลเรียบร้อยแล้ว"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Dim docIDExported As String = ""
-                    strSQL = "select max(docid) as docid from lib_acqreportdoc"
-                    docIDExported = db.GetResult(strSQL)
+                    docIDExported = txtDocid.Text
                     If db.GetError = "" Then
                         Me.Cursor = Cursors.WaitCursor
                         Dim dt As New DataTable
@@ -259,6 +258,7 @@ Public Class FrmCreateDocForUser
                     End If
                 End If
             Catch ex As Exception
+                Me.Cursor = Cursors.Default
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 4, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End Try
         End If
