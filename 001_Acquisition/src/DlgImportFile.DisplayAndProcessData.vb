@@ -412,11 +412,11 @@ Partial Public Class DlgImportFile
 
             Select Case Mode
                 Case 1
-                    ' The row index is the first two characters of Editmodes, e.g. "07" gives row
-                    ' 7, so it covers rows 0 to 99.
-                    NeccessaryRecord(CInt(Mid(Editmodes, 1, 2)), Neccessary)
-                    DuplicateRecord(CInt(Mid(Editmodes, 1, 2)), Duplicate, dtDupAll)
-                    RemoveRecordByFilterPassedBlockAsync(dgvResource.Rows(CInt(Mid(Editmodes, 1, 2))).Cells(ACQCODE.Name).Value.ToString())
+                    ' The row index is Editmodes without its last two characters (the column),
+                    ' e.g. "0712" gives row 7 and "12303" row 123.
+                    NeccessaryRecord(CInt(Mid(Editmodes, 1, Editmodes.Length - 2)), Neccessary)
+                    DuplicateRecord(CInt(Mid(Editmodes, 1, Editmodes.Length - 2)), Duplicate, dtDupAll)
+                    RemoveRecordByFilterPassedBlockAsync(dgvResource.Rows(CInt(Mid(Editmodes, 1, Editmodes.Length - 2))).Cells(ACQCODE.Name).Value.ToString())
                 Case 5
                     Dim dtsave = CreateRecord()
                     If dtsave.Count <> 0 Then
