@@ -143,6 +143,7 @@ Public Class FrmImportItem
                 rDT = New DataTable
                 conn.Open()
                 adapter.Fill(rDT)
+                conn.Dispose()
                 rowsCount = rDT.Rows.Count
                 ' EndImport catches its own errors, so this also runs when oexcel was never
                 ' created.
@@ -156,6 +157,7 @@ Public Class FrmImportItem
                 rDT = New DataTable
                 conn.Open()
                 adapter.Fill(rDT)
+                conn.Dispose()
                 rowsCount = rDT.Rows.Count
                 EndImport()
             Case ".csv"
@@ -282,7 +284,7 @@ Public Class FrmImportItem
         osheet = oexcel.Worksheets(1)
         osheet.Name = "sheet1"
         Generate_Sheet()
-        obook.SaveAs(FileName2)
+        obook.SaveAs(FileName2, If(TypeFile = ".csv", Excel.XlFileFormat.xlCSV, If(TypeFile = ".xls", Excel.XlFileFormat.xlExcel8, Excel.XlFileFormat.xlOpenXMLWorkbook)))
         EndImport()
     End Sub
 
@@ -302,9 +304,9 @@ Public Class FrmImportItem
         osheet.Range("I1").Value = "NET PRICE"
         osheet.Range("J1").Value = "PUBLISHER"
         ' Picks up after the rows already counted as inserted or failed. For example, with
-        ' rowsCount 10, countComplete 3 and countError 1, it runs i = 5 to 10. eRow keeps the
+        ' rowsCount 10, countComplete 3 and countError 1, it runs i = 4 to 9. eRow keeps the
         ' sheet row, and i is passed as the rDT row index.
-        For i As Integer = (countComplete + countError) + 1 To rowsCount
+        For i As Integer = (countComplete + countError) To rowsCount - 1
             eRow += 1
             writeExcel(eRow, i)
         Next

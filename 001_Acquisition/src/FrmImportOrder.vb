@@ -289,6 +289,7 @@ Public Class FrmImportOrder
 
             con.Open()
             oda.Fill(rDT)
+            con.Dispose()
             rowsCount = rDT.Rows.Count
             EndImport()
 comp:
@@ -397,7 +398,7 @@ comp:
         ' Must match the "[sheet1$]" query in OpenExcel.
         osheet.Name = "sheet1"
         Generate_Sheet()
-        obook.SaveAs(FileName2)
+        obook.SaveAs(FileName2, If(TypeFile = ".csv", Excel.XlFileFormat.xlCSV, If(TypeFile = ".xls", Excel.XlFileFormat.xlExcel8, Excel.XlFileFormat.xlOpenXMLWorkbook)))
         EndImport()
     End Sub
 
@@ -415,7 +416,7 @@ comp:
 
         ' Starts after the rows already counted as complete or error. Any failure on a row is
         ' swallowed in writeExcel.
-        For r As Integer = (countComplete + countError + 1) To rowsCount
+        For r As Integer = (countComplete + countError) To rowsCount - 1
             eRow += 1
             writeExcel(eRow, r)
         Next
