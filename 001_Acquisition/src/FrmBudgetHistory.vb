@@ -212,32 +212,19 @@ Public Class FrmBudgetHistory
                 ' Fills only the top half, so the column's own header text still shows below the
                 ' group label.
                 rect.Height = CInt(rect.Height / 2)
-                Using bgBrush As New SolidBrush(Me.dgvBudget.ColumnHeadersDefaultCellStyle.BackColor)
-                    e.Graphics.FillRectangle(bgBrush, rect)
+                PaintHeaderText(e.Graphics, str(I), rect)
+                Using dline As New Pen(Me.dgvBudget.GridColor)
+                    e.Graphics.DrawLine(dline, rect.X, rect.Height, rect.Width + rect.X, rect.Height)
                 End Using
-                Using fmt As New StringFormat, fgBrush As New SolidBrush(Me.dgvBudget.ColumnHeadersDefaultCellStyle.ForeColor)
-                    fmt.Alignment = StringAlignment.Center
-                    fmt.LineAlignment = StringAlignment.Center
-
-                    e.Graphics.DrawString(str(I), _
-                      Me.dgvBudget.ColumnHeadersDefaultCellStyle.Font, _
-                      fgBrush, rect, fmt)
-                    Using dline As New Pen(Me.dgvBudget.GridColor)
-                        e.Graphics.DrawLine(dline, rect.X, rect.Height, rect.Width + rect.X, rect.Height)
-                    End Using
-                    ' Mono centres a header's text (BottomCenter is not kept), under the group label:
-                    ' each of the two columns' own text is drawn again in the lower half.
-                    For K As Integer = J To J + 1
-                        Dim cell As Rectangle = Me.dgvBudget.GetCellDisplayRectangle(K, -1, True)
-                        cell.Inflate(-1, 0)
-                        cell.Y += rect.Height + 1
-                        cell.Height -= rect.Height + 2
-                        Using bgBrush As New SolidBrush(Me.dgvBudget.ColumnHeadersDefaultCellStyle.BackColor)
-                            e.Graphics.FillRectangle(bgBrush, cell)
-                        End Using
-                        e.Graphics.DrawString(Me.dgvBudget.Columns(K).HeaderText, Me.dgvBudget.ColumnHeadersDefaultCellStyle.Font, fgBrush, cell, fmt)
-                    Next
-                End Using
+                ' Mono centres a header's text (BottomCenter is not kept), under the group label:
+                ' each of the two columns' own text is drawn again in the lower half.
+                For K As Integer = J To J + 1
+                    Dim cell As Rectangle = Me.dgvBudget.GetCellDisplayRectangle(K, -1, True)
+                    cell.Inflate(-1, 0)
+                    cell.Y += rect.Height + 1
+                    cell.Height -= rect.Height + 2
+                    PaintHeaderText(e.Graphics, Me.dgvBudget.Columns(K).HeaderText, cell)
+                Next
                 I += 1
             ElseIf J < 3 Or J = 7 Then
                 Dim rect As Rectangle = Me.dgvBudget.GetCellDisplayRectangle(J, -1, True)
@@ -245,19 +232,23 @@ Public Class FrmBudgetHistory
                 rect.Y += 1
                 rect.Width -= 2
                 rect.Height -= 2
-                Using bgBrush As New SolidBrush(Me.dgvBudget.ColumnHeadersDefaultCellStyle.BackColor)
-                    e.Graphics.FillRectangle(bgBrush, rect)
-                End Using
-                Using fmt As New StringFormat, fgBrush As New SolidBrush(Me.dgvBudget.ColumnHeadersDefaultCellStyle.ForeColor)
-                    fmt.Alignment = StringAlignment.Center
-                    fmt.LineAlignment = StringAlignment.Center
-                    e.Graphics.DrawString(Me.dgvBudget.Columns(J).HeaderText, _
-                      Me.dgvBudget.ColumnHeadersDefaultCellStyle.Font, _
-                      fgBrush, rect, fmt)
-                End Using
+                PaintHeaderText(e.Graphics, Me.dgvBudget.Columns(J).HeaderText, rect)
             End If
         Next
 
+    End Sub
+
+    ''' <summary>
+    ''' Fills rect with the header back colour and draws text centred in it.
+    ''' </summary>
+    Private Sub PaintHeaderText(ByVal g As Graphics, ByVal text As String, ByVal rect As Rectangle)
+        Dim style As DataGridViewCellStyle = Me.dgvBudget.ColumnHeadersDefaultCellStyle
+        Using bgBrush As New SolidBrush(style.BackColor), fgBrush As New SolidBrush(style.ForeColor), fmt As New StringFormat
+            fmt.Alignment = StringAlignment.Center
+            fmt.LineAlignment = StringAlignment.Center
+            g.FillRectangle(bgBrush, rect)
+            g.DrawString(text, style.Font, fgBrush, rect, fmt)
+        End Using
     End Sub
 
     ''' <summary>
