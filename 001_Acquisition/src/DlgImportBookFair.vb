@@ -599,18 +599,10 @@ Public Class DlgImportBookFair
 
         Generate_Sheet()
 
-        obook.SaveAs(FileName2, SaveFormat(TypeFile))
+        obook.SaveAs(FileName2, DlgImportItem.SaveFormat(TypeFile))
         EndImport()
 
     End Sub
-
-    Private Function SaveFormat(ByVal ext As String) As Excel.XlFileFormat
-        Select Case ext
-            Case ".xls" : Return Excel.XlFileFormat.xlExcel8
-            Case ".csv" : Return Excel.XlFileFormat.xlCSV
-            Case Else : Return Excel.XlFileFormat.xlOpenXMLWorkbook
-        End Select
-    End Function
 
     Sub Generate_Sheet()
 

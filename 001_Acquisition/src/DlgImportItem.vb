@@ -285,7 +285,7 @@ Public Class DlgImportItem
         obook.SaveAs(FileName2, SaveFormat(TypeFile))
         EndImport()
     End Sub
-    Private Function SaveFormat(ByVal ext As String) As telreRen.XlFileFormat
+    Friend Shared Function SaveFormat(ByVal ext As String) As telreRen.XlFileFormat
         Select Case ext
             Case ".xls" : Return telreRen.XlFileFormat.xlExcel8
             Case ".csv" : Return telreRen.XlFileFormat.xlCSV

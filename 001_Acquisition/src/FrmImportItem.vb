@@ -284,7 +284,7 @@ Public Class FrmImportItem
         osheet = oexcel.Worksheets(1)
         osheet.Name = "sheet1"
         Generate_Sheet()
-        obook.SaveAs(FileName2, If(TypeFile = ".csv", Excel.XlFileFormat.xlCSV, If(TypeFile = ".xls", Excel.XlFileFormat.xlExcel8, Excel.XlFileFormat.xlOpenXMLWorkbook)))
+        obook.SaveAs(FileName2, DlgImportItem.SaveFormat(TypeFile))
         EndImport()
     End Sub
 

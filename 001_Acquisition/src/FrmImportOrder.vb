@@ -398,7 +398,7 @@ comp:
         ' Must match the "[sheet1$]" query in OpenExcel.
         osheet.Name = "sheet1"
         Generate_Sheet()
-        obook.SaveAs(FileName2, If(TypeFile = ".csv", Excel.XlFileFormat.xlCSV, If(TypeFile = ".xls", Excel.XlFileFormat.xlExcel8, Excel.XlFileFormat.xlOpenXMLWorkbook)))
+        obook.SaveAs(FileName2, DlgImportItem.SaveFormat(TypeFile))
         EndImport()
     End Sub
 
