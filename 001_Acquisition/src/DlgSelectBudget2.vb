@@ -591,11 +591,8 @@ Public Class DlgSelectBudget2
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         ' Index 0 reloads the full list from the database and ignores the text. Indexes 1 and 2
         ' filter displayDT, which LoadBudget fills first if it has not run yet.
-        If cmbSearch.SelectedIndex <> 0 AndAlso displayDT Is Nothing Then
-            LoadBudget()
-            If displayDT Is Nothing Then
-                Exit Sub
-            End If
+        If Not BudgetListLoaded() Then
+            Exit Sub
         End If
         Select Case cmbSearch.SelectedIndex
             Case 0
@@ -619,15 +616,23 @@ Public Class DlgSelectBudget2
         End Select
     End Sub
 
+    ''' <summary>
+    ''' For the filters (indexes 1 and 2), loads displayDT first if LoadBudget has not run yet.
+    ''' False when it is still empty.
+    ''' </summary>
+    Private Function BudgetListLoaded() As Boolean
+        If cmbSearch.SelectedIndex <> 0 AndAlso displayDT Is Nothing Then
+            LoadBudget()
+        End If
+        Return cmbSearch.SelectedIndex = 0 OrElse displayDT IsNot Nothing
+    End Function
+
     Private Sub txtSearch_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSearch.KeyDown
         'Select case on the keyvalue
         Select Case e.KeyCode
             Case Keys.Enter
-                If cmbSearch.SelectedIndex <> 0 AndAlso displayDT Is Nothing Then
-                    LoadBudget()
-                    If displayDT Is Nothing Then
-                        Exit Sub
-                    End If
+                If Not BudgetListLoaded() Then
+                    Exit Sub
                 End If
                 Cursor = Cursors.WaitCursor
 
