@@ -582,7 +582,6 @@ Partial Public Class ACQ_RECORD
         Dim exc As New DbExecute
         Dim conn As New Oracle.ManagedDataAccess.Client.OracleConnection()
         Dim strSql As String = ""
-        Dim dr As Oracle.ManagedDataAccess.Client.OracleDataReader
         Dim UNITID As String = ""
         If exc.OpenConn(conn) = True Then
 
@@ -619,21 +618,8 @@ Partial Public Class ACQ_RECORD
                 pUnitId.Direction = ParameterDirection.Output
                 oc.Parameters.Add(pUnitId)
                 oc.ExecuteNonQuery()
-                Dim newUnitId As String = pUnitId.Value.ToString()
-
-                ' The new UNITID is read back by the id the insert returned. It is read
-                ' inside the same uncommitted transaction, so the row just inserted is visible to
-                ' it.
-                strSql = "select UNITID from lib_acqrecunit where unitid = :unitid"
-                oc.CommandText = strSql
-                oc.Parameters.Clear()
-                oc.Parameters.Add("unitid", newUnitId)
-                dr = oc.ExecuteReader
-                If (dr.HasRows) Then
-                    dr.Read()
-                    UNITID = dr("UNITID").ToString()
-                End If
-                dr.Close()
+                ' The new UNITID is the one the insert returned.
+                UNITID = pUnitId.Value.ToString()
                 otr.Commit()
             Catch ex As Exception
                 otr.Rollback()

@@ -36,7 +36,6 @@ Public Class DlgManageBudget
                 End If
 
                 Dim SQL As String
-                Dim rs As OracleDataReader
                 ' The duplicate check uses the code with all spaces removed and lowercased ("Ab 1"
                 ' becomes "ab1"). The stored value is the raw text, set below.
                 Dim BCode As String = Replace(tbxBCODE.Text, "  ", "")
@@ -121,21 +120,12 @@ Public Class DlgManageBudget
                     Dim pNewId As New OracleParameter("newid", OracleDbType.Decimal, ParameterDirection.Output)
                     cmd.Parameters.Add(pNewId)
                     cmd.ExecuteNonQuery()
-                    Dim newId As String = pNewId.Value.ToString
                     cmd.Parameters.Clear()
 
-                    ' The new id is read inside the same transaction, and BUDGETID must be set
-                    ' before BudgetTran runs because the history insert takes BUDGETID from this
-                    ' property.
-                    SQL = "select budgetid as BUDGETID from lib_acqrecbudget where budgetid = " & newId
-                    cmd.CommandText = SQL
-                    rs = cmd.ExecuteReader()
-                    If rs.HasRows Then
-                        rs.Read()
-                        Dbudget.BUDGETID = CInt(rs.Item("BUDGETID").ToString)
-                        BUDGETID = rs.Item("BUDGETID").ToString
-                    End If
-                    rs.Close()
+                    ' The new id is the one the insert returned, and BUDGETID must be set before
+                    ' BudgetTran runs because the history insert takes BUDGETID from this property.
+                    BUDGETID = pNewId.Value.ToString
+                    Dbudget.BUDGETID = CInt(BUDGETID)
                     ' An added record has no earlier data, so databefore is empty.
                     SQL = BudgetTran(1, "", DB)
                     cmd.CommandText = SQL
