@@ -56,7 +56,6 @@ Partial Public Class ACQ_RECORD
                             binf.bibid
                         FROM
                             lib_bibinfo  binf 
-                            --INNER JOIN lib_bibinfo   binf ON bisn.bibid = binf.bibid
                         WHERE binf.BIBSTATUSID <> 0 AND "
             Else
                 StrSQL = "SELECT
