@@ -31,12 +31,6 @@ Partial Public Class AcqSerialClass
 
     Private repeatDT As New DataTable
     Private objClass As New AcqClass
-    ''' <summary>
-    ''' Fetched once from the server when the instance is constructed, in yyyyMMdd form to match the
-    ''' expectdate column text.
-    ''' </summary>
-    Private Serverdate As String = Dates.DateTime.GetServerDateTime("yyyyMMdd", True)
-
     Private DbExecute As DbExecute
 
 
