@@ -422,11 +422,7 @@ Partial Public Class DlgImportFile
     End Sub
 
     Private Sub SeeALLTSM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SeeALLTSM.Click
-        If ACQRECIDs.Length <> 0 And BIBIDs.Length <> 0 Then
-            GetReportDup("All")
-        Else
-            GetReportDup("All")
-        End If
+        GetReportDup("All")
     End Sub
 
     Private Sub GetReportDup(ByVal type As String)
