@@ -382,8 +382,7 @@ Public Class FrmCreateCashBorrowing
                 MessageBox.Show(getMessage("บันทึกข้อมูลเรียบร้อยแล้ว"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 'Show Document
                 Dim brcid As String = ""
-                strSQL = "select max(BRCID) as BRCID from LIB_ACQBORROWINGCASH"
-                brcid = dbExecute.GetResult(strSQL)
+                brcid = txtBRCID.Text
                 Dim doc As New DataTable
 
                 ' The document template is chosen by the system culture: "borrowing-EN" for "en"
@@ -468,8 +467,8 @@ Public Class FrmCreateCashBorrowing
                 End If
 
                 ' The balance check runs first and the cash-limit policy check runs after it. When
-                ' a policy row exists, the later check sets the final warning text and Save state,
-                ' replacing the balance result.
+                ' a policy row exists, the later check can add its own warning and disable Save,
+                ' but it does not clear a balance shortfall.
                 If sum > curBTemp Then
                     lblWarning.Text = getMessage("จำนวนเงินรวมในใบขอยืมเงินสดมากกว่างบคงเหลือประมาณการ")
                     lblWarning.Visible = True
@@ -493,13 +492,15 @@ Public Class FrmCreateCashBorrowing
                         btnSave.Enabled = False
                         lblWarning.Text = getMessage("วงเงินในการขอยืมเงินสดในแต่ละครั้ง ไม่เกิน {0} บาท", maxlimit.ToString("#,##0.00"))
                     Else
-                        lblWarning.Visible = False
-                        btnSave.Enabled = True
+                        lblWarning.Visible = sum > curBTemp
+                        btnSave.Enabled = sum <= curBTemp
                     End If
                 End If
             End If
 
         Catch ex As Exception
+            BudgetID = ""
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
         End Try
 
@@ -528,9 +529,14 @@ Public Class FrmCreateCashBorrowing
             End If
 
             Dim IndexNum As Integer = 0
-            ' The current row is the one removed. The grid click handler checks only the clicked
-            ' row, so the checked row is normally the current row.
-            IndexNum = dgvSuggestion.CurrentRow.Index
+            ' The checked row is the one removed. The grid click handler checks only the clicked
+            ' row, so normally only one row is checked.
+            For Each dr As DataGridViewRow In dgvSuggestion.Rows
+                If CBool(dr.Cells(0).Value) Then
+                    IndexNum = dr.Index
+                    Exit For
+                End If
+            Next
             dgvSuggestion.Rows.RemoveAt(IndexNum)
             ' The grid and Rdt are removed at the same index so they stay aligned by position,
             ' which the Save lookup depends on.
@@ -568,8 +574,8 @@ Public Class FrmCreateCashBorrowing
                         btnSave.Enabled = False
                         lblWarning.Text = getMessage("วงเงินในการขอยืมเงินสดในแต่ละครั้ง ไม่เกิน {0} บาท", maxlimit.ToString("#,##0.00"))
                     Else
-                        lblWarning.Visible = False
-                        btnSave.Enabled = True
+                        lblWarning.Visible = sum > curBTemp
+                        btnSave.Enabled = sum <= curBTemp
                     End If
                 End If
             Else
