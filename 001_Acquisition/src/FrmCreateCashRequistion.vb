@@ -397,8 +397,7 @@ Public Class FrmCreateCashRequistion
                 Dim db As New DbExecute
                 Dim crtid As String = ""
 
-                strSQL = "select max(CRTID) as CRTID from LIB_ACQCASHREQUISTION"
-                crtid = db.GetResult(strSQL)
+                crtid = txtCRTID.Text
 
 
                 Dim dt As New DataTable
@@ -481,8 +480,8 @@ Public Class FrmCreateCashRequistion
                     lblWarning.Visible = False
                     btnSave.Enabled = True
                 End If
-                ' This limit check runs after the balance check and sets lblWarning and btnSave
-                ' again, so its result is the one left on screen.
+                ' This limit check runs after the balance check and may set lblWarning and btnSave
+                ' again, but it does not re-enable Save when the balance check failed.
                 cashPo = objPolicy.GetCashPolicy
 
                 ''---check condition of normal limit
@@ -496,7 +495,7 @@ Public Class FrmCreateCashRequistion
                         lblWarning.Visible = True
                         btnSave.Enabled = False
                         lblWarning.Text = getMessage("วงเงินในการขอเบิกเงินสดในแต่ละครั้ง ไม่เกิน {0} บาท", maxlimit.ToString("#,##0.00"))
-                    Else
+                    ElseIf sum <= curBTemp Then
                         lblWarning.Visible = False
                         btnSave.Enabled = True
                     End If
@@ -506,7 +505,8 @@ Public Class FrmCreateCashRequistion
             End If
 
         Catch ex As Exception
-
+            BudgetID = ""
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
 
@@ -563,7 +563,7 @@ Public Class FrmCreateCashRequistion
                         lblWarning.Visible = True
                         btnSave.Enabled = False
                         lblWarning.Text = getMessage("วงเงินในการขอเบิกเงินสดในแต่ละครั้ง ไม่เกิน {0} บาท", maxlimit.ToString("#,##0.00"))
-                    Else
+                    ElseIf sum <= curBTemp Then
                         lblWarning.Visible = False
                         btnSave.Enabled = True
                     End If
@@ -574,7 +574,8 @@ Public Class FrmCreateCashRequistion
             End If
 
         Catch ex As Exception
-
+            btnSave.Enabled = False
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
     End Sub
