@@ -264,6 +264,7 @@ Public Class FrmCreateClaimDoc
         itemList = Mid(itemList, 1, Len(itemList) - 1)
 
         If Insert_Claim() Then
+            btnSave.Enabled = False
             MessageBox.Show(getMessage("บันทึกข้อมูลเรียบร้อยแล้ว"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             Dim rptDt As New DataTable
@@ -295,6 +296,7 @@ Public Class FrmCreateClaimDoc
                     MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 4, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 End Try
             End If
+            FrmRpt.Dispose()
         End If
 
     End Sub
