@@ -20,6 +20,7 @@ Public Class FrmCreateComplimentDoc
     Dim ACQITEMList As New ArrayList
     Dim strItemList As String = ""
     Dim CMPLIST As ArrayList, strCMPLIST As String = ""
+    Dim _CMPID As String = ""
     Public Sub New(ByVal strList As String, ByVal list As ArrayList, ByVal vdid As String)
         MyBase.New()
 
@@ -33,6 +34,7 @@ Public Class FrmCreateComplimentDoc
         ACQITEMList = list
         strItemList = strList
         Query_Vendor()
+        If LocalSettings.Default.SysCulture.ToString = "en" Then rdbEN.Checked = True
         Load_ComplimentTemplate()
         Load_ACQITEM(strList)
     End Sub
@@ -74,7 +76,7 @@ Public Class FrmCreateComplimentDoc
     Private Sub Load_ComplimentTemplate()
         Try
             Dim dtTemplate As New DataTable
-            If rdbEN.Checked = True Or LocalSettings.Default.SysCulture.ToString = "en" Then
+            If rdbEN.Checked = True Then
                 txtDocNo.Text = "No. "
                 dtTemplate = objDoc.GetDocTemplate("cmp-EN", "1")
             Else
@@ -195,11 +197,11 @@ Public Class FrmCreateComplimentDoc
                             bibtitle = dt.Rows(Item)("SGTITLE").ToString
                             bibcallsub = dt.Rows(Item)("SGAUTHOR").ToString
                             ISBN = dt.Rows(Item)("SGISBN").ToString
+                            planningyear = dt.Rows(Item)("SGYEAR").ToString
+                            bibedition = dt.Rows(Item)("SGEDITION").ToString
                             objsuggestion.CheckRepeat(objClass.ReTextToInsert(bibtitle), objClass.ReTextToInsert(bibcallsub), objClass.ReTextToInsert(ISBN), planningyear, objClass.ReTextToInsert(bibedition), "")
                             bib_id = objsuggestion._BIBID
                             acqbib_id = objsuggestion._ACQBIBID
-                            planningyear = dt.Rows(Item)("SGYEAR").ToString
-                            bibedition = dt.Rows(Item)("SGEDITION").ToString
                             bibpublisher = dt.Rows(Item)("SGPUBLISHER").ToString
                             biblanguage = dt.Rows(Item)("LANGCODE").ToString
                             If biblanguage = "" Then biblanguage = "tha"
@@ -343,6 +345,7 @@ Public Class FrmCreateComplimentDoc
 
     Private Function Insert_CMPDoc() As Boolean
         Dim cmpid As String = objCompliment.GenCMPID
+        _CMPID = cmpid
         Dim dt As New DataTable
         Dim servicedate As String = (Dates.DateTime.GetServerDateTime("yyyyMMdd", True))
 
@@ -464,7 +467,7 @@ Public Class FrmCreateComplimentDoc
                     Next
                     strCMPLIST = Mid(strCMPLIST, 1, Len(strCMPLIST) - 1)
 
-                    Insert_AcqItem()
+                    If Not Insert_AcqItem() Then Exit Sub
                 End If
                 If Insert_CMPDoc() Then
                     Dim db As New DbExecute
@@ -472,8 +475,7 @@ Public Class FrmCreateComplimentDoc
 
                     Cursor = Cursors.WaitCursor
                     Dim CMPID As String = ""
-                    strSQL = "SELECT nvl(max(CMPID),0) FROM lib_acqcmpdoc"
-                    CMPID = db.GetResult(strSQL)
+                    CMPID = _CMPID
                     Dim dsDoc As New DataTable
                     dsDoc = objDoc.GetDocument("cmp", "", True, CMPID, "", 0, "", acqSort.Defaultvalue)
                     Dim frmprint As New FrmShowDocument(dsDoc, FrmShowDocument.Doc.cmp)
@@ -575,6 +577,8 @@ Public Class FrmCreateComplimentDoc
 
     Private Sub dgvSuggestion_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvSuggestion.Click
         If dgvSuggestion.RowCount > 0 Then
+            Dim hit As DataGridView.HitTestInfo = dgvSuggestion.HitTest(dgvSuggestion.PointToClient(Control.MousePosition).X, dgvSuggestion.PointToClient(Control.MousePosition).Y)
+            If hit.Type <> DataGridViewHitTestType.Cell Then Exit Sub
             If CBool(dgvSuggestion.CurrentRow.Cells("Colckb").Value) = True Then
                 dgvSuggestion.CurrentRow.Cells("Colckb").Value = False
             Else
