@@ -123,7 +123,9 @@ Public Class FrmCreateEDBApvDoc
             End If
 
         Catch ex As Exception
-
+            sUPID = ""
+            txtBudget.Text = ""
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 4, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 End Class
