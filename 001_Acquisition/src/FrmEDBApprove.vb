@@ -250,8 +250,8 @@ Public Class FrmEDBApprove
                                 End If
                             End If
 
-                            ' The balance is read through cmd, so it sees charges already made
-                            ' inside this transaction for earlier rows.
+                            ' CheckBalance reads the committed balance on a connection of its own, so
+                            ' it is compared with the total of the approved rows of this row's unit.
                             budgetbalance = objpolicy.CheckBalance(row.Cells("ColUPID").Value.ToString, 0, cmd)
                             If status_bg = "3" Then
                             Else
@@ -259,7 +259,7 @@ Public Class FrmEDBApprove
                                     MessageBox.Show(getMessage("งบประมาณ : ") & unit & vbCrLf & _
                                         getMessage("มีงบประมาณไม่เพียงพอในการอนุมัติสั่งซื้อ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                                     Return False
-                                ElseIf budgetbalance < _AMOUNT Then
+                                ElseIf budgetbalance < dgvApprove.Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Cells("Colapprove").Value.ToString = "True" AndAlso r.Cells("ColUPID").Value.ToString = row.Cells("ColUPID").Value.ToString).Sum(Function(r) CDbl(r.Cells("ColEDBPRICE").Value.ToString)) Then
                                     MessageBox.Show(getMessage("งบประมาณ : ") & unit & vbCrLf & _
                                             getMessage("มีงบประมาณไม่เพียงพอในการอนุมัติสั่งซื้อ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                                     Return False
@@ -304,7 +304,7 @@ Public Class FrmEDBApprove
                             cmd.Parameters.Clear()
 
                             strSQL = "update lib_acqedborder set EDBORSTATUS=213"
-                            strSQL &= " where EDBORID=:docid"
+                            strSQL &= " where EDBORID=:docid and EDBORSTATUS<>212"
                             cmd.CommandText = strSQL
                             cmd.Parameters.Add("docid", _DOCID)
                             cmd.ExecuteNonQuery()
@@ -384,8 +384,8 @@ Public Class FrmEDBApprove
                                 End If
                             End If
 
-                            ' Here too, the balance is compared with the total of every loaded
-                            ' row, not with this row's price.
+                            ' Here too, the balance is compared with the total of the approved rows
+                            ' of this row's unit.
                             budgetbalance = objpolicy.CheckBalance(row.Cells("ColUPID").Value.ToString, 0, cmd)
                             If status_bg = "3" Then
                             Else
@@ -393,7 +393,7 @@ Public Class FrmEDBApprove
                                     MessageBox.Show(getMessage("งบประมาณ : ") & unit & vbCrLf & _
                                         getMessage("มีงบประมาณไม่เพียงพอในการอนุมัติสั่งซื้อ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                                     Return False
-                                ElseIf budgetbalance < _AMOUNT Then
+                                ElseIf budgetbalance < dgvApprove.Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Cells("Colapprove").Value.ToString = "True" AndAlso r.Cells("ColUPID").Value.ToString = row.Cells("ColUPID").Value.ToString).Sum(Function(r) CDbl(r.Cells("ColEDBPRICE").Value.ToString)) Then
                                     MessageBox.Show(getMessage("งบประมาณ : ") & unit & vbCrLf & _
                                             getMessage("มีงบประมาณไม่เพียงพอในการอนุมัติสั่งซื้อ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                                     Return False
