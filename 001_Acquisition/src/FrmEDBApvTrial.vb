@@ -30,7 +30,7 @@ Public Class FrmEDBApvTrial
             TabPage1.Controls.Add(objEDB)
             objEDB.Dock = DockStyle.Fill
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -77,7 +77,7 @@ Public Class FrmEDBApvTrial
                     TabPage2.Controls.Add(objEDBTR)
                     objEDBTR.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
             Case 2
                 Try
@@ -89,7 +89,7 @@ Public Class FrmEDBApvTrial
                     TabPage3.Controls.Add(objHis)
                     objHis.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
             Case 3
                 Try
@@ -101,7 +101,7 @@ Public Class FrmEDBApvTrial
                     TabPage4.Controls.Add(objVD)
                     objVD.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
         End Select
 
