@@ -27,7 +27,7 @@ Public Class FrmEDBOrder
             Me.TabPage1.Controls.Add(Me.objWait)
             Me.objWait.Dock = DockStyle.Fill
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -50,7 +50,7 @@ Public Class FrmEDBOrder
                     Me.TabPage1.Controls.Add(Me.objWait)
                     Me.objWait.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
             Case 1
