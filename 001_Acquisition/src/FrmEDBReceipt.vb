@@ -23,6 +23,7 @@ Public Class FrmEDBReceipt
             Me.TabPage1.Controls.Add(Me.objRec)
             Me.objRec.Dock = DockStyle.Fill
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
@@ -59,6 +60,7 @@ Public Class FrmEDBReceipt
                     Me.TabPage2.Controls.Add(Me.objRecHis)
                     Me.objRecHis.Dock = DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
                 End Try
 
