@@ -23,7 +23,7 @@ Public Class FrmEDBRenewal
             TabPage1.Controls.Add(objEDB)
             objEDB.Dock = DockStyle.Fill
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -50,7 +50,7 @@ Public Class FrmEDBRenewal
                     TabPage1.Controls.Add(objEDB)
                     objEDB.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
             Case 1
