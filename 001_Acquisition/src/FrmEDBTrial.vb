@@ -43,6 +43,7 @@ Public Class FrmEDBTrial
                     Me.TabPage1.Controls.Add(Me.objtrial)
                     Me.objtrial.Dock = DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
 
@@ -59,6 +60,7 @@ Public Class FrmEDBTrial
                     Me.TabPage2.Controls.Add(Me.objEst)
                     Me.objEst.Dock = DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
 
