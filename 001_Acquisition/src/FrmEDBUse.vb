@@ -17,7 +17,7 @@ Public Class FrmEDBUse
             TabPage2.Controls.Add(objPC)
             objPC.Dock = DockStyle.Fill
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -40,7 +40,7 @@ Public Class FrmEDBUse
                     TabPage2.Controls.Add(objPC)
                     objPC.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
             Case 1
                 Try
@@ -53,7 +53,7 @@ Public Class FrmEDBUse
                     TabPage3.Controls.Add(objEst)
                     objEst.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
 
         End Select
