@@ -37,10 +37,9 @@ Public Class FrmExportItem
     End Sub
 
     ''' <summary>
-    ''' This field initializer starts an Excel instance when the form is constructed, whichever
-    ''' format is chosen later.
+    ''' The Excel instance is started for each Excel export, not when the form is constructed.
     ''' </summary>
-    Dim _excel As New Microsoft.Office.Interop.Excel.Application
+    Dim _excel As Microsoft.Office.Interop.Excel.Application
     Dim wBook As Microsoft.Office.Interop.Excel.Workbook
     Dim wSheet As Microsoft.Office.Interop.Excel.Worksheet
     Dim dt As DataTable
@@ -59,12 +58,16 @@ Public Class FrmExportItem
     Dim _CREATEDATE As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True)
     Private _type As ExportType
     Private Sub DatatableToExcel(ByVal dtTemp As DataTable)
+        colIndex = 0
+        rowIndex = 0
+        countComplete = 0
 
         Try
             If TypeFile = ".xls" Or TypeFile = ".xlsx" Then
 
                 ' Creates the workbook on the UI thread before the worker starts. The worker then
                 ' writes through _excel.Cells, which targets this active sheet.
+                _excel = New Microsoft.Office.Interop.Excel.Application
                 wBook = _excel.Workbooks.Add()
                 wSheet = wBook.ActiveSheet()
 
@@ -76,18 +79,18 @@ Public Class FrmExportItem
                     _excel.Cells(1, colIndex) = dc.ColumnName
                 Next
 
-            ElseIf TypeFile = ".csv" Then
+            ElseIf TypeFile = ".csv" Or TypeFile = ".txt" Then
                 dt = dtTemp
             End If
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
     Private Sub btnExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExport.Click
         Try
             ' This must run before RunWorkerAsync because it assigns dt, which DoWork and
-            ' ProgressChanged read. It assigns dt only for .xls, .xlsx and .csv.
+            ' ProgressChanged read. It assigns dt only for .xls, .xlsx, .csv and .txt.
             DatatableToExcel(rDT)
             btnExport.Enabled = False
             dgv.Rows.Clear()
@@ -149,7 +152,7 @@ Public Class FrmExportItem
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
@@ -159,13 +162,12 @@ Public Class FrmExportItem
             ' Computed from countComplete at click time while the worker may still be adding rows.
             countCancel = dt.Rows.Count - countComplete
             btnExport.Enabled = False
-            Cancel()
         End If
     End Sub
 
     Private Sub bgWorker_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgWorker.DoWork
         Try
-            ' CancellationPending is read only here and in the catch, before and after the loops.
+            ' CancellationPending is read here, in the Excel row loop and in the catch.
             If (bgWorker.CancellationPending = True) Then
                 e.Cancel = True
             End If
@@ -174,6 +176,10 @@ Public Class FrmExportItem
 
                 'export every row in datatable
                 For Each dr In dt.Rows
+                    If bgWorker.CancellationPending Then
+                        e.Cancel = True
+                        Exit Sub
+                    End If
                     rowIndex = rowIndex + 1
                     colIndex = 0
                     For Each dc In dt.Columns
@@ -201,7 +207,7 @@ Public Class FrmExportItem
                 wBook.Close()
                 _excel.Quit()
 
-            ElseIf TypeFile = ".csv" Then
+            ElseIf TypeFile = ".csv" Or TypeFile = ".txt" Then
                 Try
                     strFileName = saveFile.FileName
 
@@ -225,7 +231,7 @@ Public Class FrmExportItem
                             seperator = ""
                             sb = New StringBuilder
                             For Each dcc As DataColumn In dt.Columns
-                                sb.Append(seperator).Append(dr(dcc.ColumnName))
+                                sb.Append(seperator).Append(CsvField(dr(dcc.ColumnName)))
                                 seperator = delim
                             Next
                             StreamWriter.WriteLine(sb.ToString())
@@ -235,7 +241,7 @@ Public Class FrmExportItem
                         Next
 
                     Catch ex As Exception
-
+                        Throw
                     Finally
                         If StreamWriter IsNot Nothing Then
                             ' Closing the writer also closes the underlying FileStream.
@@ -244,7 +250,7 @@ Public Class FrmExportItem
                     End Try
 
                 Catch
-
+                    Throw
                 End Try
             End If
 
@@ -253,6 +259,8 @@ Public Class FrmExportItem
 
             If bgWorker.CancellationPending = True Then
                 e.Cancel = True
+            Else
+                Throw
             End If
         End Try
 
@@ -273,6 +281,7 @@ Public Class FrmExportItem
     Private Sub bgWorker_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgWorker.RunWorkerCompleted
         If e.Cancelled Then
             lblPercent.Text = "Canceled!"
+            Cancel()
         ElseIf e.Error IsNot Nothing Then
             lblPercent.Text = "Error: " & e.Error.Message
 
@@ -363,5 +372,13 @@ Public Class FrmExportItem
 
         End Try
     End Sub
+
+    Private Function CsvField(ByVal value As Object) As String
+        Dim s As String = Convert.ToString(value)
+        If s.IndexOfAny(New Char() {","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then
+            Return """" & s.Replace("""", """""") & """"
+        End If
+        Return s
+    End Function
 
 End Class
