@@ -245,7 +245,7 @@ Public Class FrmGrantUnit
 
                 If implementsPatron = True Then
                     Dim instancePatronForm As ItfPatronSearch = Activator.CreateInstance(DDCPatronType)
-                    Dim implementInterfaceControl As Form = instancePatronForm.getForm
+                    Using implementInterfaceControl As Form = instancePatronForm.getForm
                     instancePatronForm.sSearchType = 1
 
                     If implementInterfaceControl.ShowDialog = DialogResult.OK Then
@@ -287,6 +287,7 @@ Public Class FrmGrantUnit
                         Next
 
                     End If
+                    End Using
                 End If
 
                 ' offID stays empty when the dialog is cancelled, so units are reloaded only after
@@ -382,7 +383,8 @@ Public Class FrmGrantUnit
 
 
         Catch ex As Exception
-
+            btSave.Enabled = True
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 
