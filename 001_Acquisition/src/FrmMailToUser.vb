@@ -45,6 +45,7 @@ Public Class FrmMailToUser
             TabPage1.Controls.Add(objUcResource)
             objUcResource.Dock = DockStyle.Fill
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
 
@@ -68,6 +69,7 @@ Public Class FrmMailToUser
                     TabPage1.Controls.Add(objUcResource)
                     objUcResource.Dock = DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
             Case 1
@@ -80,6 +82,7 @@ Public Class FrmMailToUser
                     TabPage3.Controls.Add(objUcBib)
                     objUcBib.Dock = DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
             Case 2
@@ -93,6 +96,7 @@ Public Class FrmMailToUser
                     TabPage2.Controls.Add(objUcHistory)
                     objUcHistory.Dock = DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
 
                 End Try
 
