@@ -68,13 +68,13 @@ Public NotInheritable Class FrmMenu
                             New TreeNodeMouseClickEventArgs(trvMenu.Nodes.Find("Node8", True).FirstOrDefault, Windows.Forms.MouseButtons.Left, 1, 0, 0))
                     Case BelsaVik.VendorType.vendor.ToString
                         trvMenu_NodeMouseClick(Nothing,
-                            New TreeNodeMouseClickEventArgs(trvMenu.Nodes.Find("Node9", True).FirstOrDefault, Windows.Forms.MouseButtons.Left, 1, 0, 0))
+                            New TreeNodeMouseClickEventArgs(New TreeNode() With {.Name = "Node9"}, Windows.Forms.MouseButtons.Left, 1, 0, 0))
                     Case BelsaVik.VendorType.sponsor.ToString
                         trvMenu_NodeMouseClick(Nothing,
                             New TreeNodeMouseClickEventArgs(trvMenu.Nodes.Find("Node10", True).FirstOrDefault, Windows.Forms.MouseButtons.Left, 1, 0, 0))
                     Case BelsaVik.VendorType.agency.ToString
                         trvMenu_NodeMouseClick(Nothing,
-                            New TreeNodeMouseClickEventArgs(trvMenu.Nodes.Find("Node111e", True).FirstOrDefault, Windows.Forms.MouseButtons.Left, 1, 0, 0))
+                            New TreeNodeMouseClickEventArgs(New TreeNode() With {.Name = "Node111e"}, Windows.Forms.MouseButtons.Left, 1, 0, 0))
                 End Select
             ' Other types are matched by exact type against every open form, not only the MDI
             ' children. Subclasses do not count as a match.
