@@ -51,6 +51,7 @@ Public Class FrmPO
                 Me.pnlcreatePODoc.Controls.Add(Me.objPODoc)
                 Me.objPODoc.Dock = Windows.Forms.DockStyle.Fill
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
                 Exit Sub
             End Try
         End If
@@ -79,7 +80,8 @@ Public Class FrmPO
                     Me.pnlPOResource.Controls.Add(Me.objPOResource)
                     Me.objPOResource.Dock = Windows.Forms.DockStyle.Fill
                 Catch ex As Exception
-                    ' A failure here is not reported and can leave the panel empty.
+                    ' A failure here is reported and can leave the panel empty.
+                    MessageBox.Show(ex.Message)
                     Exit Sub
                 End Try
 
@@ -94,6 +96,7 @@ Public Class FrmPO
                     Me.pnlcreatePODoc.Controls.Add(Me.objPODoc)
                     Me.objPODoc.Dock = Windows.Forms.DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                     Exit Sub
                 End Try
 
@@ -108,6 +111,7 @@ Public Class FrmPO
                     Me.pnlPoDoc.Controls.Add(Me.objPODocprint)
                     Me.objPODocprint.Dock = Windows.Forms.DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                     Exit Sub
                 End Try
 
