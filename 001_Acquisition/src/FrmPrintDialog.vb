@@ -33,6 +33,8 @@ Public Class FrmPrintDialog
     End Sub
 
     Private Sub FrmPrintDialog_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Me.DialogResult = System.Windows.Forms.DialogResult.Retry
+        If Me.DialogResult <> System.Windows.Forms.DialogResult.OK Then
+            Me.DialogResult = System.Windows.Forms.DialogResult.Retry
+        End If
     End Sub
 End Class
