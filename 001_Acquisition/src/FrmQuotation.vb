@@ -51,7 +51,7 @@ Public Class FrmQuotation
             TabPage1.Controls.Add(objQuotation1)
             objQuotation1.Dock = DockStyle.Fill
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
 
@@ -87,14 +87,16 @@ Public Class FrmQuotation
                     TabPage2.Controls.Add(objQuotation2)
                     objQuotation2.Dock = DockStyle.Fill
                 Catch ex As Exception
-                    objQuotation2 = New UcQuotationResponse
-                    TabPage2.Controls.Add(objQuotation2)
-                    objQuotation2.Dock = DockStyle.Fill
+                    MessageBox.Show(ex.Message)
                 End Try
-            ' Only TabPage4 is rebuilt here, whichever inner tab TabControl2 is showing; TabPage5
-            ' and TabPage6 are rebuilt only by TabControl2's own event.
+            ' The inner page TabControl2 is showing is rebuilt here; TabPage5 and TabPage6 are
+            ' rebuilt through TabControl2's own handler.
             Case 2
                 ''//ประมวลราคา
+                If TabControl2.SelectedIndex <> 0 Then
+                    TabControl2_SelectedIndexChanged(TabControl2, EventArgs.Empty)
+                    Exit Select
+                End If
                 Try
                     If Not objCompare1 Is Nothing Then
                         TabPage4.Controls.Clear()
@@ -104,7 +106,7 @@ Public Class FrmQuotation
                     TabPage4.Controls.Add(objCompare1)
                     objCompare1.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
             ' Index 3 is TabPage7, since TabPage4 to TabPage6 sit inside TabControl2.
             Case 3
