@@ -195,7 +195,7 @@ Public Class FrmQuotationResponse
         End If
         If CDbl(txtPrice.Text) <= 0 Or CDbl(txtNetPrice.Text) <= 0 Then
             MessageBox.Show(getMessage("ระบุราคามากกว่า 0"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            If txtNetPrice.Text = "0" Then
+            If CDbl(txtPrice.Text) <= 0 Then
                 txtPrice.Select()
             End If
             If txtNetPrice.Text = "0" Then
@@ -322,7 +322,7 @@ Public Class FrmQuotationResponse
                         Next
 
                         MessageBox.Show("บันทึกข้อมูลเรียบร้อยแล้ว", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        dgvQuotationResource.Rows.RemoveAt(dgvQuotationResource.CurrentRow.Index)
+                        dgvQuotationResource.Rows.RemoveAt(i)
                         If CheckResource(_QTID) = True Then 'update QTFLAG ตารางส่วนการ
                             strSQL = "update LIB_ACQSENDQUO set qtflag=1"
                             strSQL &= " where qtid=" & _QTID
