@@ -25,6 +25,7 @@ Public Class FrmReceipt
             TabPage1.Controls.Add(recp1)
             recp1.Dock = DockStyle.Fill
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -44,6 +45,7 @@ Public Class FrmReceipt
                     TabPage1.Controls.Add(recp1)
                     recp1.Dock = DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
 
             Case 1
@@ -56,6 +58,7 @@ Public Class FrmReceipt
                     TabPage2.Controls.Add(recp2)
                     recp2.Dock = DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
             Case 2
                 Try
@@ -67,6 +70,7 @@ Public Class FrmReceipt
                     TabPage3.Controls.Add(recp3)
                     recp3.Dock = DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
             Case 3
                 Try
@@ -78,6 +82,7 @@ Public Class FrmReceipt
                     TabPage4.Controls.Add(recp4)
                     recp4.Dock = DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
         End Select
     End Sub
