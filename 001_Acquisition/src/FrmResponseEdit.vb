@@ -75,11 +75,11 @@ Public Class FrmResponseEdit
 
                 txtQuoNo.Text = dt.Rows(j)("QUONO").ToString
 
-                Me.dtpQuoNo.Value = BelsaVik.Dates.DateTime.Format(dt.Rows(0)("QUODATE").ToString, "/")
+                Me.dtpQuoNo.Value = BelsaVik.Dates.DateTime.Format(dt.Rows(j)("QUODATE").ToString, "/")
 
                 Me.txtTransferTime.Text = dt.Rows(j)("TRANSFERTIME").ToString
 
-                Me.dtpQuoEnd.Value = BelsaVik.Dates.DateTime.Format(dt.Rows(0)("PRICEUNTIL").ToString, "/")
+                Me.dtpQuoEnd.Value = BelsaVik.Dates.DateTime.Format(dt.Rows(j)("PRICEUNTIL").ToString, "/")
 
                 Me.txtPrice.Text = CDbl(dt.Rows(j)("PRICE").ToString).ToString("#,##0.00")
                 ' Net price is rebuilt from the stored full price and discount. For example,
@@ -160,7 +160,7 @@ Public Class FrmResponseEdit
             MessageBox.Show(getMessage("ระบุราคามากกว่า 0"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
 
-            If txtNetPrice.Text = "0" Then
+            If CDbl(txtPrice.Text) <= 0 Then
                 txtPrice.Select()
             End If
             If txtNetPrice.Text = "0" Then
