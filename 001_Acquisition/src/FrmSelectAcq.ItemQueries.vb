@@ -36,7 +36,7 @@ Partial Public Class FrmSelectAcq
         BudgetList = New ArrayList
         For Each dr As DataGridViewRow In dgvSuggestion.Rows
             ' Cell 0 holds the text "True" or "False", which CBool parses.
-            If CBool(dr.Cells(0).Value) Then
+            If CBool(dr.Cells(0).Value) AndAlso dr.Cells("ColACQITEMID").Value.ToString <> "" Then
                 BudgetList.Add(dr.Cells("Colupid").Value.ToString) 'เก็บ Budget ID ที่ถูกเลือก
             End If
         Next
