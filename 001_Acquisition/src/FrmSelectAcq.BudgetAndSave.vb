@@ -142,10 +142,10 @@ Partial Public Class FrmSelectAcq
                         ' A net price of zero means no net price was given, so the cover price is
                         ' used. Then the discount below works out to 0.00.
                         If CDbl(book.NETPRICE) = 0 Then book.NETPRICE = book.PRICE
-                        If book.PRICE <> "0.00" And book.NETPRICE <> "0.00" Then
+                        If CDbl(book.PRICE) <> 0 And CDbl(book.NETPRICE) <> 0 Then
                             ' The discount is a percentage of the cover price. For example, price
                             ' 250.00 and net 200.00 give (250 - 200) / 250 * 100 = 20.00. It is
-                            ' computed only when neither string is exactly "0.00".
+                            ' computed only when neither value is zero.
                             book.DISCOUNT = (((CDbl(book.PRICE) - CDbl(book.NETPRICE)) / CDbl(book.PRICE)) * 100).ToString("###0.00")
                         Else
                             book.DISCOUNT = "0.00"
@@ -286,7 +286,7 @@ Partial Public Class FrmSelectAcq
                         media.SYSTEMREQUIRE = newctr.txtSystem.Text
 
                         If CDbl(media.NETPRICE) = 0 Then media.NETPRICE = media.PRICE
-                        If media.PRICE <> "0.00" And media.NETPRICE <> "0.00" Then
+                        If CDbl(media.PRICE) <> 0 And CDbl(media.NETPRICE) <> 0 Then
                             ' Same discount rule as for books. For example, price 500.00 and net
                             ' 450.00 give 10.00.
                             media.DISCOUNT = (((CDbl(media.PRICE) - CDbl(media.NETPRICE)) / CDbl(media.PRICE)) * 100).ToString("###0.00")
@@ -413,7 +413,7 @@ Partial Public Class FrmSelectAcq
                         media.SYSTEMREQUIRE = newctr.txtSystem.Text
 
                         If CDbl(media.NETPRICE) = 0 Then media.NETPRICE = media.PRICE
-                        If media.PRICE <> "0.00" And media.NETPRICE <> "0.00" Then
+                        If CDbl(media.PRICE) <> 0 And CDbl(media.NETPRICE) <> 0 Then
                             ' Same discount rule as for books. For example, price 800.00 and net
                             ' 600.00 give 25.00.
                             media.DISCOUNT = (((CDbl(media.PRICE) - CDbl(media.NETPRICE)) / CDbl(media.PRICE)) * 100).ToString("###0.00")
