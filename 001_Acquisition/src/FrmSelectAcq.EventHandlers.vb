@@ -77,27 +77,22 @@ Partial Public Class FrmSelectAcq
     ''' Each hover sets the text through getMessage, like the message boxes on this form.
     ''' </summary>
     Private Sub btnCreatePO_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCreatePO.MouseHover
-        Dim ToolTip1 As New ToolTip()
         ToolTip1.SetToolTip(Me.btnCreatePO, getMessage("จัดทำใบสั่งซื้อ ข้อมูลที่จำเป็นต้องระบุคือ ราคา และ งบประมาณ"))
     End Sub
 
     Private Sub btnCash_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCash.MouseHover
-        Dim ToolTip1 As New ToolTip()
         ToolTip1.SetToolTip(Me.btnCash, getMessage("จัดซื้อด้วยวิธีจัดซื้อเงินสด"))
     End Sub
 
     Private Sub btnCompliment_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCompliment.MouseHover
-        Dim ToolTip1 As New ToolTip()
         ToolTip1.SetToolTip(Me.btnCompliment, getMessage("ขออภินันทนาการ"))
     End Sub
 
     Private Sub btnQuotation_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnQuotation.MouseHover
-        Dim ToolTip1 As New ToolTip()
         ToolTip1.SetToolTip(Me.btnQuotation, getMessage("จัดซื้อด้วยวิธีการตกลงราคา"))
     End Sub
 
     Private Sub btnNoAcq_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNoAcq.MouseHover
-        Dim ToolTip1 As New ToolTip()
         ToolTip1.SetToolTip(Me.btnNoAcq, getMessage("ไม่จัดซื้อทรัพยากร ต้องระบุเหตุผลในการไม่จัดซื้อ"))
     End Sub
 
@@ -115,6 +110,7 @@ Partial Public Class FrmSelectAcq
     ''' The history is for dgvSuggestion.CurrentRow, and rows with an empty ACQBIBID are ignored.
     ''' </summary>
     Private Sub mnuHistory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHistory.Click
+        If dgvSuggestion.CurrentRow Is Nothing Then Exit Sub
         If dgvSuggestion.CurrentRow.Cells("ColACQBIBID").Value.ToString = "" Then Exit Sub
         Dim sid As String = dgvSuggestion.CurrentRow.Cells("ColACQBIBID").Value.ToString
         Dim dlg As FrmShowHistory = New FrmShowHistory(2, sid)
@@ -158,6 +154,7 @@ Partial Public Class FrmSelectAcq
             End If
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 13, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
@@ -306,6 +303,7 @@ Partial Public Class FrmSelectAcq
     Private Sub txtPage_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPage.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
+                If txtPage.Text = "" Then Exit Sub
                 Me.Cursor = Cursors.WaitCursor
                 ' Pages are zero-based in Load_ACQITEM, so typing 3 and pressing Enter loads index
                 ' 2.
@@ -459,6 +457,7 @@ Partial Public Class FrmSelectAcq
         Select Case CInt(Me.cmbMatType.SelectedValue.ToString)
             Case 1
                 Try
+                    Me.pnlDetail.Controls.Clear()
                     If objBook IsNot Nothing Then
                         Me.pnlDetail.Controls.Clear()
                         objBook.Dispose()
@@ -490,6 +489,7 @@ Partial Public Class FrmSelectAcq
                 End Try
             Case 3, 5, 6, 7     'เทปฟังก์ก, เทปฟังภาพ,แผ่นซีดี, สื่ออิเล็กทรอนิกส์
                 Try
+                    Me.pnlDetail.Controls.Clear()
                     If objComputer IsNot Nothing Then
                         Me.pnlDetail.Controls.Clear()
                         objComputer.Dispose()
