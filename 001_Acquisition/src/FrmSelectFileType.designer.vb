@@ -102,6 +102,19 @@ Partial Class FrmSelectFileType
         Me.ResumeLayout(False)
 
     End Sub
+
+    'Keeps one file type checked across the panel and the group box.
+    Private Sub SyncFileTypeOptions(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdbExcel1.CheckedChanged, rdbExcel2.CheckedChanged, rdbText.CheckedChanged, rdbCsv.CheckedChanged
+        Dim picked As System.Windows.Forms.RadioButton = DirectCast(sender, System.Windows.Forms.RadioButton)
+        If Not picked.Checked Then Return
+        If picked Is rdbExcel1 OrElse picked Is rdbExcel2 Then
+            rdbText.Checked = False
+            rdbCsv.Checked = False
+        Else
+            rdbExcel1.Checked = False
+            rdbExcel2.Checked = False
+        End If
+    End Sub
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents rdbExcel2 As System.Windows.Forms.RadioButton
     Friend WithEvents rdbText As System.Windows.Forms.RadioButton
