@@ -167,16 +167,16 @@ Public Class FrmSendDoc
                 strSQL = "select i.acqitemid from lib_acqthkitem ci,lib_acqthkdoc c,lib_acqitem i,lib_acqcreatehistory h"
                 strSQL &= " where ci.acqitemid=h.sgid and h.acqitemid=i.acqitemid and h.CRTYPEID=8 and ci.thkid=c.thkid"
                 strSQL &= " and c.thkid=" & CLng(Me.txtCmpid.Text)
-                ' This reads the sendflag written earlier in the same transaction, so rows come
-                ' back only when rdbSend was chosen.
-                strSQL &= " and c.sendflag=1"
+                ' This reads the sendflag written earlier in the same transaction, matching the
+                ' option that was chosen.
+                strSQL &= " and c.sendflag=" & If(Me.rdbNoSend.Checked, 2, 1)
 
                 Dim dtTHK As New DataTable
 
                 Dim daTHK As New OracleDataAdapter(strSQL, objDB.Conn)
                 daTHK.Fill(dtTHK)
 
-                If dtTHK Is Nothing OrElse dtTHK.Rows.Count = 0 Then
+                If Me.rdbNoSend.Checked = True Then
 
                     For j = 0 To dtTHK.Rows.Count - 1
 
@@ -212,9 +212,12 @@ Public Class FrmSendDoc
                 Return True
 
             Catch ex As Exception
+                tx.Rollback()
 
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 2, 1) + ControlChars.NewLine + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Return False
+            Finally
+                objDB.CloseConn()
             End Try
         Else
         End If
