@@ -55,8 +55,8 @@ Public Class FrmSetBudget
             dr("STATUS") = htAdd("STATUS").ToString
             dr("StatusName") = htAdd("STATUSNAME").ToString
 
-            dr("iEdit") = New Bitmap(My.Resources.GridEdit16)
-            dr("iViweUnit") = New Bitmap(My.Resources.CrossRef16)
+            dr("iEdit") = iedit
+            dr("iViweUnit") = iviewunit
 
 
             dt.Rows.Add(dr)
@@ -160,11 +160,12 @@ Public Class FrmSetBudget
         End Try
     End Sub
     Private Sub CheckedRec(ByVal index As Integer)
+        Dim wasChecked As Boolean = CBool(DgvBudget.Rows(index).Cells(ColCheck.Name).Value)
         For Each dgvr As DataGridViewRow In DgvBudget.Rows
             ' Clearing every row first keeps at most one row checked.
             dgvr.Cells(ColCheck.Name).Value = False
         Next
-        If CBool(DgvBudget.Rows(index).Cells(ColCheck.Name).Value) Then
+        If wasChecked Then
             DgvBudget.Rows(index).Cells(ColCheck.Name).Value = False
         Else
             DgvBudget.Rows(index).Cells(ColCheck.Name).Value = True
@@ -221,8 +222,8 @@ Public Class FrmSetBudget
         dlgEdit.Text = "แก้ไขงบประมาณ"
         dlgEdit.ShowDialog()
         If dlgEdit.DialogResult = Windows.Forms.DialogResult.OK Then
-            Dim iedit As New Bitmap(My.Resources.GridEdit16)
-            Dim iviewunit As New Bitmap(My.Resources.CrossRef16)
+            Dim iedit As Object = DgvBudget.Rows(index).Cells(ColEdit.Name).Value
+            Dim iviewunit As Object = DgvBudget.Rows(index).Cells(ColViewUnit.Name).Value
             Dim ii As Integer = 0
             Dim htEdit As New Hashtable
             Dim curdate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True).ToString
@@ -242,8 +243,8 @@ Public Class FrmSetBudget
                 .Cells(ColCloseTime.Name).Value = acqRecord.ConTime(htEdit("CLOSETIME").ToString, "HHMM")
                 .Cells(ColStatus.Name).Value = htEdit("STATUS").ToString
                 .Cells(ColStatusName.Name).Value = htEdit("STATUSNAME").ToString
-                .Cells(ColEdit.Name).Value = New Bitmap(My.Resources.GridEdit16)
-                .Cells(ColViewUnit.Name).Value = New Bitmap(My.Resources.CrossRef16)
+                .Cells(ColEdit.Name).Value = iedit
+                .Cells(ColViewUnit.Name).Value = iviewunit
             End With
 
 
