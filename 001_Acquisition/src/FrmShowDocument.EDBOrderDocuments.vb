@@ -36,11 +36,9 @@ Partial Public Class FrmShowDocument
             dr("subject") = Regex.Unescape(Replace(subject + dtDoc.Rows(n)("subject").ToString, "<br>", "\r\n"))
             dr("docname") = Regex.Unescape(Replace(dtDoc.Rows(n)("docname").ToString, "<br>", "\r\n"))
             _DocName = dtDoc.Rows(n)("docname").ToString
-            ' Two unescape passes are needed. The first turns the "<br>" text into real CR LF, and
-            ' the second turns the eight "\t" texts into tab characters. Any backslash sequence
-            ' stored in the body is processed by both passes, and a stray backslash makes
-            ' Regex.Unescape throw.
-            dr("body") = Regex.Unescape(Replace(Regex.Unescape(Replace(dtDoc.Rows(n)("body").ToString, "<br>", "\r\n")), "<tab>", "\t\t\t\t\t\t\t\t"))
+            ' The "<br>" text is turned into a real CR LF, and "<tab>" into eight tab characters.
+            ' Any backslash stored in the body is kept as it is.
+            dr("body") = Replace(Replace(dtDoc.Rows(n)("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
             dr("footer") = Regex.Unescape(Replace(dtDoc.Rows(n)("footer").ToString, "<br>", "\r\n"))
             dr("patron") = Regex.Unescape(Replace(dtDoc.Rows(n)("patron").ToString, "<br>", "\r\n"))
             ' [LOCATION] is substituted before Regex.Unescape, so backslashes in the location name
