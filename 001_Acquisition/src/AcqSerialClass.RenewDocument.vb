@@ -58,7 +58,7 @@ Partial Public Class AcqSerialClass
             strSQL += " nvl(pt.fnamethai,pt.fnameeng) || ' ' || nvl(pt.LNAMETHAI,pt.LNAMEENG) as usersuggest"
             strSQL += ",bib.repeatflag,bib.repeatnote,i.unit"
             strSQL += ",nvl(pr.PRIONAME,pr.prioname) as prioname,bib.langcode,bib.reason,bib.prioid,bib.patronid  ,pr.weight "
-            strSQL += ",r.regid,f.freqdesc,f.freqid,r.startyear,r.numyear,r.startissue,r.fee,r.paydate,r.PAYAMOUNT,r.paydetail,sp.paytypeth"
+            strSQL += ",r.regid,f.freqdesc,f.freqid,r.startyear,r.numyear,r.startissue,r.fee,r.payfee,r.paydate,r.PAYAMOUNT,r.paydetail,sp.paytypeth"
             strSQL += " ,s.memberno,s.invoiceno,s.dateentered,s.memberflag,s.vdid as svdid,s.enddate,s.scrpid,bib.bibid,s.locationid as slocationid"
             strSQL += ",d.docname,d.subject,d.body,d.footer,d.patron,d.position"
 
@@ -116,7 +116,7 @@ Partial Public Class AcqSerialClass
             strSQL += " nvl(pt.fnamethai,pt.fnameeng) || ' ' || nvl(pt.LNAMETHAI,pt.LNAMEENG)"
             strSQL += ",bib.repeatflag,bib.repeatnote,i.unit"
             strSQL += ",nvl(pr.PRIONAME,pr.prioname),bib.langcode,bib.reason,bib.prioid,bib.patronid  ,pr.weight "
-            strSQL += ",r.regid,f.freqdesc,f.freqid,r.startyear,r.numyear,r.startissue,r.fee,r.paydate,r.PAYAMOUNT,r.paydetail,sp.paytypeth"
+            strSQL += ",r.regid,f.freqdesc,f.freqid,r.startyear,r.numyear,r.startissue,r.fee,r.payfee,r.paydate,r.PAYAMOUNT,r.paydetail,sp.paytypeth"
             strSQL += " ,s.memberno,s.invoiceno,s.dateentered,s.memberflag,s.vdid ,s.enddate,s.scrpid,bib.bibid,s.locationid"
             strSQL += ",d.docname,d.subject,d.body,d.footer,d.patron,d.position"
             ' Rows come out by priority weight first and then by title.
@@ -155,7 +155,7 @@ Partial Public Class AcqSerialClass
             strSQL += " || pt.lnamethai as usersuggest"
             strSQL += ",bib.repeatflag,bib.repeatnote,i.unit"
             strSQL += ",pr.prioname,bib.langcode,bib.reason,bib.prioid,bib.patronid  ,pr.weight "
-            strSQL += ",r.regid,f.freqdesc,f.freqid,r.startyear,r.numyear,r.startissue,r.fee,r.paydate,r.PAYAMOUNT,r.paydetail,sp.paytypeth"
+            strSQL += ",r.regid,f.freqdesc,f.freqid,r.startyear,r.numyear,r.startissue,r.fee,r.payfee,r.paydate,r.PAYAMOUNT,r.paydetail,sp.paytypeth"
             strSQL += " ,s.memberno,s.invoiceno,s.dateentered,s.memberflag,s.vdid as svdid,s.enddate,s.scrpid,bib.bibid,s.locationid as slocationid"
             strSQL += ",d.docname,d.subject,d.body,d.footer,d.patron,d.position"
 
@@ -206,7 +206,7 @@ Partial Public Class AcqSerialClass
             strSQL += " || pt.lnamethai"
             strSQL += ",bib.repeatflag,bib.repeatnote,i.unit"
             strSQL += ",pr.prioname,bib.langcode,bib.reason,bib.prioid,bib.patronid  ,pr.weight "
-            strSQL += ",r.regid,f.freqdesc,f.freqid,r.startyear,r.numyear,r.startissue,r.fee,r.paydate,r.PAYAMOUNT,r.paydetail,sp.paytypeth"
+            strSQL += ",r.regid,f.freqdesc,f.freqid,r.startyear,r.numyear,r.startissue,r.fee,r.payfee,r.paydate,r.PAYAMOUNT,r.paydetail,sp.paytypeth"
             strSQL += " ,s.memberno,s.invoiceno,s.dateentered,s.memberflag,s.vdid ,s.enddate,s.scrpid,bib.bibid,s.locationid"
             strSQL += ",d.docname,d.subject,d.body,d.footer,d.patron,d.position"
             strSQL += "   order by pr.weight ,  bib.title "

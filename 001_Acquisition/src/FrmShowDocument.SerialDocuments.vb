@@ -324,7 +324,7 @@ Partial Public Class FrmShowDocument
             row("serverdate") = docto & dt.Rows(i)("serverdate").ToString
             row("fee") = CDbl(dt.Rows(i)("fee").ToString).ToString("#,##0.00")
             row("payamount") = CDbl(dt.Rows(i)("payamount").ToString).ToString("#,##0.00")
-            row("payfee") = CDbl(dt.Rows(i)("fee").ToString).ToString("#,##0.00")
+            row("payfee") = CDbl(dt.Rows(i)("payfee").ToString).ToString("#,##0.00")
             row("PAYTYPETH") = dt.Rows(i)("PAYTYPETH").ToString
             row("paydetail") = dt.Rows(i)("paydetail").ToString
             row("paydate") = dt.Rows(i)("paydate").ToString
