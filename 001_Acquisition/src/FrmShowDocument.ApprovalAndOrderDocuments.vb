@@ -320,7 +320,7 @@ Partial Public Class FrmShowDocument
         ' Only the first row's qtid is used, so the comparison sheet covers one quotation even
         ' when docDT has several rows.
         quoCompareDT = objQuo.QueryQuoCompareDoc(docTable.Rows(0)("qtid").ToString)
-        If quoCompareDT.Rows.Count = 0 OrElse quoCompareDT Is Nothing Then
+        If quoCompareDT Is Nothing OrElse quoCompareDT.Rows.Count = 0 Then
             ' attach is True only when the comparison query returned rows. When it is False,
             ' ReportViewer3 is left as it was.
             attach = False
