@@ -353,7 +353,7 @@ Partial Public Class FrmShowDocument
         For i As Integer = 0 To docInfo.Rows.Count - 1
             Dim dr As DataRow = dt.NewRow
             dr.Item("no") = i + 1
-            _DocNo = docInfo.Rows(i).Item("crtid").ToString
+            _DocNo = no + docInfo.Rows(i).Item("crtid").ToString
             _DocName = docInfo.Rows(i).Item("docname").ToString
             _ServerDate = docInfo.Rows(i).Item("serverdate").ToString
             dr.Item("invcode") = docInfo.Rows(i).Item("invcode").ToString
