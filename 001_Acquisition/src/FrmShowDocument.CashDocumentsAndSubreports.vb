@@ -368,10 +368,10 @@ Partial Public Class FrmShowDocument
         Dim dtLocation As DataTable = rptDS.Tables("dtLocation")
         Dim locationDT As DataTable = New DataTable
 
-        ' QueryLocationAddress returns Nothing when there are no rows or on any error. Reading
-        ' Rows on the next line then throws.
+        ' QueryLocationAddress returns Nothing when there are no rows or on any error. No
+        ' location rows are added then.
         locationDT = QueryLocationAddress()
-        For i As Integer = 0 To locationDT.Rows.Count - 1
+        For i As Integer = 0 To If(locationDT Is Nothing, -1, locationDT.Rows.Count - 1)
             Dim dr As DataRow = dtLocation.NewRow
             dr("LOCATIONINITIAL") = locationDT.Rows(i).Item("LOCATIONINITIAL").ToString
             ' The fixed Thai labels are prepended to each value so the subreport prints label and
@@ -395,6 +395,7 @@ Partial Public Class FrmShowDocument
             print = frm._Complete
         End If
         print = frm._Complete
+        frm.Dispose()
 
 
         ' Disposing a tab page in Load also disposes a viewer hosted on it, so calls into a
