@@ -72,6 +72,8 @@ Public Class FrmShowEmail
                 CMPDoc(docDT)
             Case EmailType.thk
                 THKDoc(docDT)
+            Case EmailType.crt
+                CRTDoc(docDT)
             Case EmailType.foruser
                 UserDoc(docDT)
             Case EmailType.status
@@ -341,7 +343,7 @@ Public Class FrmShowEmail
         txtFrom.Text = objClass.QuerySender
         strSubject = tb.Rows(0)("subject").ToString
         strBody = subject & tb.Rows(0)("subject").ToString & "<br>"
-        strBody &= docto & HtmlText(tb.Rows(0)("VDCONTECTPERSON").ToString) & "<br>"
+        strBody &= HtmlText(tb.Rows(0)("VDCONTECTPERSON").ToString) & "<br>"
         strBody &= "&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;" & tb.Rows(0)("body").ToString & "<br><br>"
 
 
@@ -1016,6 +1018,7 @@ Public Class FrmShowEmail
             End If
             Return False
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         End Try
     End Function
