@@ -188,6 +188,11 @@ Partial Public Class FrmSuggestion
             ' Both branches add the same "9999" row. With no patrons found, the combo holds only
             ' the "all" entry.
             If dataTable Is Nothing OrElse dataTable.Rows.Count = 0 Then
+                If dataTable Is Nothing Then
+                    dataTable = New DataTable()
+                    dataTable.Columns.Add("SUGGESTUSERID")
+                    dataTable.Columns.Add("USERSUGGEST")
+                End If
                 Dim dr As DataRow = dataTable.NewRow
                 dr("SUGGESTUSERID") = "9999"
                 dr("USERSUGGEST") = MyBase.getMessage("[ทั้งหมด]")
