@@ -1,4 +1,5 @@
 Imports System.Data
+Imports System.Collections.Generic
 Imports BelsaVik.Database
 Imports BelsaVik.Dates
 Imports Acquisition.BelsaVikCommon
@@ -71,6 +72,7 @@ Partial Public Class FrmSuggestion
         Dim drRegisterItem As OracleDataReader
         Dim itemid As String = ""
         Dim preitemgroupid As String = ""
+        Dim indexBibIDs As New List(Of String)
         If dbAcq.OpenConn(cnAcq) Then
             com = cnAcq.CreateCommand
             tran = cnAcq.BeginTransaction()
@@ -96,6 +98,8 @@ Partial Public Class FrmSuggestion
                         author = dtSGID.Rows(i)("SGAUTHOR").ToString
                         isbn = dtSGID.Rows(i)("SGISBN").ToString
                         locationid = dtSGID.Rows(i)("locationid").ToString
+                        sgyear = dtSGID.Rows(i)("SGYEAR").ToString
+                        sgedition = dtSGID.Rows(i)("SGEDITION").ToString
                         ' CheckRepeat sets _BIBID, _ACQBIBID, _isRepeat and _RepeatNote on
                         ' objSuggestion. The lines below read them for this suggestion, so this
                         ' call must stay ahead of them.
@@ -103,13 +107,11 @@ Partial Public Class FrmSuggestion
 
                         BibID = objSuggestion._BIBID
                         AcqBibID = objSuggestion._ACQBIBID
-                        If mattypeid <> 1 Then
+                        If mattypeid = "3" OrElse mattypeid = "6" Then
                             mediaint = dtSGID.Rows(i)("MEDIATYPE").ToString
                         End If
 
                         sugpatcode = dtSGID.Rows(i)("SYSTEMREQUIRE").ToString
-                        sgyear = dtSGID.Rows(i)("SGYEAR").ToString
-                        sgedition = dtSGID.Rows(i)("SGEDITION").ToString
                         sgpublisher = dtSGID.Rows(i)("SGPUBLISHER").ToString
                         langcode = dtSGID.Rows(i)("LANGCODE").ToString
                         ' An empty language code defaults to "tha".
@@ -256,8 +258,8 @@ Partial Public Class FrmSuggestion
 
                             strSQL &= ",:pLocationID"
                             com.Parameters.Add(":pLocationID", OracleDbType.Varchar2).Value = locationid
-                            ' The literals fill ACQTYPEID with defaultAcqtype and PROCESSID with
-                            ' 0, in the order of the column list.
+                            ' The literals fill PROCESSID with defaultAcqtype (2, waiting for
+                            ' selection) and ACQTYPEID with 0, in the order of the column list.
                             strSQL &= "," & defaultAcqtype & ",0"
                             If sguser <> "" Then
                                 strSQL &= ",:pPatronID"
@@ -328,14 +330,17 @@ Partial Public Class FrmSuggestion
                                 com.Parameters.Clear()
                             End If
                         Next
+                        If Not indexBibIDs.Contains(BibID) Then indexBibIDs.Add(BibID)
                     Next
                 End If
                 ' Commit only after every suggestion and every copy succeeds. Add_Index then runs
-                ' outside the transaction, and only for the BibID of the last suggestion
+                ' outside the transaction, once for the BibID of each suggestion
                 ' processed.
                 tran.Commit()
                 dbAcq.CloseConn(cnAcq)
-                objItem.Add_Index(BibID)
+                For Each indexBibID As String In indexBibIDs
+                    objItem.Add_Index(indexBibID)
+                Next
                 Return True
             Catch ex As Exception
                 ' Rollback undoes every suggestion in the batch, including titles, copies, history
