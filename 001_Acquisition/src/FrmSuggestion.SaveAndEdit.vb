@@ -38,10 +38,10 @@ Partial Public Class FrmSuggestion
                             mAcq.NETPRICE = Replace(.txtNetprice.Text, ",", "")
                             ' A zero net price falls back to the cover price, so the discount
                             ' below comes out as 0.00 rather than 100 percent.
-                            If mAcq.NETPRICE = 0 Then mAcq.NETPRICE = mAcq.PRICE
-                            ' This compares the text against "0.00", so only an amount typed
-                            ' exactly that way takes the 0.00 branch.
-                            If mAcq.PRICE <> "0.00" And mAcq.NETPRICE <> "0.00" Then
+                            If Val(mAcq.NETPRICE) = 0 Then mAcq.NETPRICE = mAcq.PRICE
+                            ' This compares the amounts by value, so a zero or empty amount
+                            ' takes the 0.00 branch.
+                            If Val(mAcq.PRICE) <> 0 And Val(mAcq.NETPRICE) <> 0 Then
                                 ' Discount is the percentage off the cover price, kept to two
                                 ' decimals with no thousands separator. For example, price 250.00
                                 ' and net 200.00 give (250 - 200) / 250 * 100 = "20.00".
@@ -63,6 +63,11 @@ Partial Public Class FrmSuggestion
                             mAcq.PRIOID = CInt(.cmbPriority.SelectedValue.ToString)
                             ' Both commas and periods are stripped before CInt, so "1,000" and
                             ' "1.000" both become 1000.
+                            If Replace(Replace(.txtQuantity.Text, ",", ""), ".", "") = "" Then
+                                .txtQuantity.Focus()
+                                MessageBox.Show(getMessage("โปรดระบุจำนวนที่ต้องการ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                                Exit Sub
+                            End If
                             mAcq.QUANTITY = CInt(Replace(Replace(.txtQuantity.Text, ",", ""), ".", ""))
                             mAcq.REASON = .txtReason.Text
                             mAcq.LOCATIONID = CInt(LibConfig.LocationID)
@@ -180,8 +185,8 @@ Partial Public Class FrmSuggestion
                             mAcq.MEDIATYPE = CInt(.cmbType.SelectedValue.ToString)
                             mAcq.SYSTEMREQUIRE = .txtSystem.Text
                             ' Same net price fallback as for printed items.
-                            If mAcq.NETPRICE = 0 Then mAcq.NETPRICE = mAcq.PRICE
-                            If mAcq.PRICE <> "0.00" And mAcq.NETPRICE <> "0.00" Then
+                            If Val(mAcq.NETPRICE) = 0 Then mAcq.NETPRICE = mAcq.PRICE
+                            If Val(mAcq.PRICE) <> 0 And Val(mAcq.NETPRICE) <> 0 Then
                                 mAcq.DISCOUNT = (((CDbl(mAcq.PRICE) - CDbl(mAcq.NETPRICE)) / CDbl(mAcq.PRICE)) * 100).ToString("###0.00")
                             Else
                                 mAcq.DISCOUNT = "0.00"
@@ -198,6 +203,11 @@ Partial Public Class FrmSuggestion
                             mAcq.PRIOID = CInt(.cmbPriority.SelectedValue.ToString)
                             ' Same quantity handling as for printed items: commas and periods are
                             ' both removed.
+                            If Replace(Replace(.txtQuantity.Text, ",", ""), ".", "") = "" Then
+                                .txtQuantity.Focus()
+                                MessageBox.Show(getMessage("โปรดระบุจำนวนที่ต้องการ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                                Exit Sub
+                            End If
                             mAcq.QUANTITY = CInt(Replace(Replace(.txtQuantity.Text, ",", ""), ".", ""))
                             mAcq.REASON = .txtReason.Text
                             mAcq.LOCATIONID = CInt(LibConfig.LocationID)
@@ -295,8 +305,8 @@ Partial Public Class FrmSuggestion
                             mAcq.NETPRICE = Replace(.txtNetprice.Text, ",", "")
                             mAcq.MEDIATYPE = CInt(.cmbType.SelectedValue.ToString)
                             mAcq.SYSTEMREQUIRE = .txtSystem.Text
-                            If mAcq.NETPRICE = 0 Then mAcq.NETPRICE = mAcq.PRICE
-                            If mAcq.PRICE <> "0.00" And mAcq.NETPRICE <> "0.00" Then
+                            If Val(mAcq.NETPRICE) = 0 Then mAcq.NETPRICE = mAcq.PRICE
+                            If Val(mAcq.PRICE) <> 0 And Val(mAcq.NETPRICE) <> 0 Then
                                 mAcq.DISCOUNT = (((CDbl(mAcq.PRICE) - CDbl(mAcq.NETPRICE)) / CDbl(mAcq.PRICE)) * 100).ToString("###0.00")
                             Else
                                 mAcq.DISCOUNT = "0.00"
@@ -311,6 +321,11 @@ Partial Public Class FrmSuggestion
                                 Exit Sub
                             End Try
                             mAcq.PRIOID = CInt(.cmbPriority.SelectedValue.ToString)
+                            If Replace(Replace(.txtQuantity.Text, ",", ""), ".", "") = "" Then
+                                .txtQuantity.Focus()
+                                MessageBox.Show(getMessage("โปรดระบุจำนวนที่ต้องการ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                                Exit Sub
+                            End If
                             mAcq.QUANTITY = CInt(Replace(Replace(.txtQuantity.Text, ",", ""), ".", ""))
                             mAcq.REASON = .txtReason.Text
                             mAcq.LOCATIONID = CInt(LibConfig.LocationID)
@@ -422,7 +437,7 @@ Partial Public Class FrmSuggestion
         ' Any exception is caught without a message, and fields already set before it keep their
         ' new values.
         Try
-            Dim Dialog As New DlgSelectBudget2(objPolicy.QueryCurBudgetYear(), False)
+            Using Dialog As New DlgSelectBudget2(objPolicy.QueryCurBudgetYear(), False)
 
             ' Values are copied only on OK, so Cancel keeps the previously chosen budget.
             If Dialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -436,6 +451,7 @@ Partial Public Class FrmSuggestion
                 txtBBalance.Text = CDbl(Dialog._Balance).ToString("#,##0.00")
                 txtBBalanceTemp.Text = CDbl(Dialog._BalanceTemp).ToString("#,##0.00")
             End If
+            End Using
         Catch ex As Exception
 
         End Try
