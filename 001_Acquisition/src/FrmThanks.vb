@@ -25,7 +25,7 @@ Public Class FrmThanks
             TabPage5.Controls.Add(objTHKResource)
             objTHKResource.Dock = DockStyle.Fill
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
 
         ' TabPage3 stays empty until it is first selected.
@@ -68,7 +68,7 @@ Public Class FrmThanks
                     TabPage5.Controls.Add(objTHKResource)
                     objTHKResource.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    System.Windows.Forms.MessageBox.Show(ex.Message)
                 End Try
             Case 1
                 Try
