@@ -37,7 +37,7 @@ Public Class FrmWaitOrder
                 ucResource.Dock = DockStyle.Fill
 
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message)
             End Try
             tabSelect.SelectTab(0)
         Else
@@ -98,7 +98,7 @@ Public Class FrmWaitOrder
                     ucResource.Dock = DockStyle.Fill
 
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
             ' Only the first approval sub-tab is rebuilt here, whichever sub-tab is showing. The
             ' others are built only when tabApprove's selection changes.
@@ -151,7 +151,7 @@ Public Class FrmWaitOrder
                     ucAPVResource.Dock = DockStyle.Fill
 
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
             Case 1
                 Try
@@ -198,7 +198,7 @@ Public Class FrmWaitOrder
                     ucPO.Dock = DockStyle.Fill
 
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
             Case 1
                 Try
