@@ -138,7 +138,7 @@ Public Class PO
                 If LocalSettings.Default.SysCulture.ToString = "en" Then
                     strSQL = "select * from (select i.vdid,"
                     strSQL += "  count(i.acqitemid) as quantity,bib.acqbibid,"
-                    strSQL += " nvl(v.vdnameeng,v.vdnameth) as vdname"
+                    strSQL += " nvl(v.vdnameeng,v.vdnameth) as vdname,(select nvl(p.vdnameeng,p.vdnameth) from lib_acqvendor p where p.vdid=bib.publisherid) as publisher"
                     strSQL += " ,bib.title"
                     strSQL += " ||' / '"
                     strSQL += " || bib.author as itemtitle,bib.title,"
@@ -162,7 +162,7 @@ Public Class PO
 
                     strSQL += " group by i.vdid"
                     strSQL += " ,bib.acqbibid,"
-                    strSQL += " nvl(v.vdnameeng,v.vdnameth)"
+                    strSQL += " nvl(v.vdnameeng,v.vdnameth),bib.publisherid"
                     strSQL += " ,bib.title"
                     strSQL += " ||' / '"
                     strSQL += " || bib.author,bib.title,"
@@ -200,7 +200,7 @@ Public Class PO
                 Else
                     strSQL = "select * from (select i.vdid,"
                     strSQL += "  count(i.acqitemid) as quantity,bib.acqbibid,"
-                    strSQL += " nvl(v.vdnameth,v.vdnameeng) as vdname"
+                    strSQL += " nvl(v.vdnameth,v.vdnameeng) as vdname,(select nvl(p.vdnameth,p.vdnameeng) from lib_acqvendor p where p.vdid=bib.publisherid) as publisher"
                     strSQL += " ,bib.title"
                     strSQL += " ||' / '"
                     strSQL += " || bib.author as itemtitle,bib.title,"
@@ -222,7 +222,7 @@ Public Class PO
 
                     strSQL += " group by i.vdid"
                     strSQL += " ,bib.acqbibid,"
-                    strSQL += " nvl(v.vdnameth, v.vdnameeng)"
+                    strSQL += " nvl(v.vdnameth, v.vdnameeng),bib.publisherid"
                     strSQL += " ,bib.title"
                     strSQL += " ||' / '"
                     strSQL += " || bib.author,bib.title,"
@@ -320,9 +320,10 @@ Public Class PO
             strSQL += " and i.vdid       =" & ToSqlNumber(vdid)
             strSQL += " and i.acqbibid    =b.acqbibid"
             strSQL += " ) b"
-            ' An item is paired with every price group of its title, because the join uses only
-            ' acqbibid.
+            ' An item is paired only with the price group that matches its own price, net price
+            ' and discount.
             strSQL += " where a.acqbibid=b.acqbibid"
+            strSQL += " and exists (select 1 from lib_acqitem x where x.acqitemid=b.acqitemid and decode(x.price,a.price,1,0)=1 and decode(x.netprice,a.netprice,1,0)=1 and decode(x.discount,a.discount,1,0)=1)"
 
             acqitemlm = db.GetRows(strSQL)
 
@@ -358,7 +359,7 @@ Public Class PO
             strSQL += " bib.year,"
             strSQL += " bib.edition,bib.title,"
             strSQL += " i.price,i.netprice,i.discount,"
-            strSQL += " bib.repeatflag,"
+            strSQL += " bib.repeatflag,(select nvl(p.vdnameth,p.vdnameeng) from lib_acqvendor p where p.vdid=bib.publisherid) as publisher,"
             strSQL += " pr.prioname,pr.weight,"
             strSQL += " nvl(v.vdnameth,v.vdnameeng) as vdname,v.vdmail,"
             strSQL += " bib.patronid,"
@@ -401,7 +402,7 @@ Public Class PO
             strSQL += "  bib.year,"
             strSQL += "  bib.edition,bib.title,"
             strSQL += "  i.price,i.netprice,i.discount,"
-            strSQL += "  bib.repeatflag,"
+            strSQL += "  bib.repeatflag,bib.publisherid,"
             strSQL += "  pr.prioname,pr.weight,"
             strSQL += "  nvl(v.vdnameth, v.vdnameeng),v.vdmail,"
             strSQL += "  bib.patronid,"
@@ -550,7 +551,7 @@ Public Class PO
                     Case acqSort.actdate
                         strSQL += " createdate ,  createtime"
                     Case acqSort.publisher
-                        strSQL += " a.publisher"
+                        strSQL += " a.vdname"
                 End Select
             Else
                 strSQL = "select * from (select i.acqbibid,"
@@ -600,7 +601,7 @@ Public Class PO
                     Case acqSort.actdate
                         strSQL += " createdate ,  createtime"
                     Case acqSort.publisher
-                        strSQL += " a.publisher"
+                        strSQL += " a.vdname"
                 End Select
             End If
             polist = db.GetRows(strSQL)
