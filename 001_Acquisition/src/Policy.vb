@@ -44,6 +44,7 @@ Public Class Policy
         strSQL &= " where pt.pttypeid = ps.positionid"
         strSQL &= " and o.officerid=" & officerid
         strSQL &= " and ps.locationid=" & LibConfig.LocationID
+        strSQL &= " and ps.positionid=u.pttypeid"
         strSQL &= " and o.memberid=m.memberid"
         strSQL &= " and m.memberid=u.memberid"
 
@@ -221,6 +222,11 @@ Public Class Policy
 
             tb = objExecute.GetRows(strSQL)
             If tb Is Nothing OrElse tb.Rows.Count = 0 Then
+                If tb Is Nothing Then
+                    tb = New DataTable("MatType")
+                    tb.Columns.Add("mattypeid")
+                    tb.Columns.Add("mattypename")
+                End If
                 tb.Rows.Add("2", "Continuing Resources")
             End If
 
@@ -623,19 +629,24 @@ Public Class Policy
             With objExecute
                 Dim objConnection As OracleConnection = Nothing
 
-                If .OpenConn(objConnection) = True Then
-                    Dim objAdap As OracleDataAdapter = New OracleDataAdapter(strSQL, objExecute.Conn)
-                    objAdap.Fill(tb)
-                    Select Case type
-                        Case 0
-                            balance = tb.Rows(0)("balancetemp").ToString
-                        Case 1
-                            balance = tb.Rows(0)("balance").ToString
-                    End Select
-                End If
+                Try
+                    If .OpenConn(objConnection) = True Then
+                        Dim objAdap As OracleDataAdapter = New OracleDataAdapter(strSQL, objExecute.Conn)
+                        objAdap.Fill(tb)
+                        Select Case type
+                            Case 0
+                                balance = tb.Rows(0)("balancetemp").ToString
+                            Case 1
+                                balance = tb.Rows(0)("balance").ToString
+                        End Select
+                    End If
+                Finally
+                    If objConnection IsNot Nothing Then objConnection.Close()
+                End Try
             End With
             Return balance
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return 0.0
         End Try
     End Function
@@ -819,6 +830,7 @@ Public Class Policy
 
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 74, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Throw
         End Try
 
         Return strSQL
@@ -860,6 +872,7 @@ Public Class Policy
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 75, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Throw
         End Try
         Return strSQL
     End Function
@@ -944,7 +957,7 @@ Public Class Policy
                 Return tb
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Function
 
@@ -1113,12 +1126,14 @@ Public Class Policy
 
                 If sgtype = 1 Then '1=user,2=suggestion
                     tbCheck = QueryEmailForUser(acqitemidlist, "", docName)
+                    If tbCheck Is Nothing Then Return True
                     tbUser.Columns.Add("userid", GetType(String))
                     For Each row As Object In (From dr As DataRow In tbCheck Select dr("patronid")).Distinct
                         tbUser.Rows.Add(row.ToString)
                     Next
                 Else
                     tbCheck = QueryEmailSuggestion(acqitemidlist, "", docName)
+                    If tbCheck Is Nothing Then Return True
                     tbUser.Columns.Add("userid", GetType(String))
                     For Each row As Object In (From dr As DataRow In tbCheck Select dr("SUGGESTUSERID")).Distinct
                         tbUser.Rows.Add(row.ToString)
@@ -1154,7 +1169,7 @@ Public Class Policy
 
                     If tbMail.Rows(r)("email").ToString = "" Then
                         MessageBox.Show("ไม่สามารถส่งอีเมลได้ เนื่องจากไม่มีข้อมูลอีเมลของผู้รับ", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                        Exit For
+                        Continue For
                     End If
 
                     ''ส่ง
@@ -1262,9 +1277,13 @@ Public Class Policy
             Next
 
             Dim message As String = ""
+            Dim result As Boolean = True
             Dim emaillist As New DataTable
             emaillist.Columns.Add("userid", GetType(String))
             emaillist.Columns.Add("email", GetType(String))
+            For Each u As DataRow In tbUser.Rows
+                emaillist.Rows.Add(u("userid").ToString, objClass.GetUserEmailbyUserid(u("userid").ToString))
+            Next
             For Each user As DataRow In emaillist.Rows
                 Select Case type
                     Case 1
@@ -1341,12 +1360,11 @@ Public Class Policy
 
                 If obj.Send(False) = False Then
                     MessageBox.Show(obj.errormsg, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                    Return False
-                Else
-                    Return True
+                    result = False
                 End If
 
             Next
+            Return result
 
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 77, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -1381,6 +1399,7 @@ Public Class Policy
             End If
             rate = objExecute.GetRows(strSQL)
 
+            Dim strSelect As String = strSQL
             Dim mxml As New MXMLParser
 
             For Each r As DataRow In rate.Rows
@@ -1399,6 +1418,7 @@ Public Class Policy
                 objExecute.Execute(strSQL)
             Next
 
+            rate = objExecute.GetRows(strSelect)
             Return rate
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 78, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
