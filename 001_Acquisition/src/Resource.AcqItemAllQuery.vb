@@ -82,7 +82,7 @@ Partial Public Class Resource
                             p.weight,
                             item.acqbibid,
                             MAX(ch.createdate) AS createdate,
-                            MAX(ch.createtime) AS createtime
+                            SUBSTR(MAX(ch.createdate || ch.createtime), 9) AS createtime
                         FROM
                             lib_acqbib             bib
                             LEFT JOIN lib_acqitem            item ON bib.acqbibid = item.acqbibid
@@ -208,7 +208,7 @@ Partial Public Class Resource
                             p.weight,
                             item.acqbibid,
                             MAX(ch.createdate) AS createdate,
-                            MAX(ch.createtime) AS createtime
+                            SUBSTR(MAX(ch.createdate || ch.createtime), 9) AS createtime
                         FROM
                             lib_acqbib             bib
                             LEFT JOIN lib_acqitem            item ON bib.acqbibid = item.acqbibid
