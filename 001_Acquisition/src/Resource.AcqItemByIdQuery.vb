@@ -97,7 +97,10 @@ Partial Public Class Resource
                 strSQL &= "   order by pr.weight ,  bib.title )a"
                 strSQL &= " left join  "
                 strSQL &= " (select i.acqbibid,max(h.createdate) as createdate,max(h.createtime) as createtime from lib_acqcreatehistory h,lib_acqitem i"
-                strSQL &= " where  i.acqitemid  In (" & acqitemid & ") And i.acqitemid=h.acqitemid"
+                strSQL &= " where i.acqitemid=h.acqitemid"
+                If acqitemid <> "" Then
+                    strSQL &= " and i.acqitemid in (" & acqitemid & ")"
+                End If
                 strSQL &= " and h.CRTYPEID in (1,2) group by i.acqbibid"
                 strSQL &= " order by i.acqbibid)b  On a.acqbibid=b.acqbibid order by createdate,createtime"
             Else
@@ -181,7 +184,10 @@ Partial Public Class Resource
                 strSQL &= "   order by pr.weight ,  bib.title )a"
                 strSQL &= " left join  "
                 strSQL &= " (select i.acqbibid,max(h.createdate) as createdate,max(h.createtime) as createtime from lib_acqcreatehistory h,lib_acqitem i"
-                strSQL &= " where  i.acqitemid  In (" & acqitemid & ") And i.acqitemid=h.acqitemid"
+                strSQL &= " where i.acqitemid=h.acqitemid"
+                If acqitemid <> "" Then
+                    strSQL &= " and i.acqitemid in (" & acqitemid & ")"
+                End If
                 strSQL &= " and h.CRTYPEID in (1,2) group by i.acqbibid"
                 strSQL &= " order by i.acqbibid)b  On a.acqbibid=b.acqbibid order by createdate,createtime"
             End If
@@ -259,13 +265,13 @@ Partial Public Class Resource
 
         Select Case type
             Case "date"
-                strSQL = "select distinct max(h.createdate) from lib_acqcreatehistory h ,lib_acqitem i where h.acqitemid=i.acqitemid and h.CRTYPEID in(1,2)"
+                strSQL = "select max(d) from (select distinct max(h.createdate) as d from lib_acqcreatehistory h ,lib_acqitem i where h.acqitemid=i.acqitemid and h.CRTYPEID in(1,2)"
                 strSQL &= " and i.acqitemid in (" & acqitemid & ")"
-                strSQL &= " group by h.acqitemid"
+                strSQL &= " group by h.acqitemid)"
             Case "time"
-                strSQL = "select distinct max(h.createtime) from lib_acqcreatehistory h ,lib_acqitem i where h.acqitemid=i.acqitemid and h.CRTYPEID in(1,2)"
+                strSQL = "select max(d) from (select distinct max(h.createtime) as d from lib_acqcreatehistory h ,lib_acqitem i where h.acqitemid=i.acqitemid and h.CRTYPEID in(1,2)"
                 strSQL &= " and i.acqitemid in (" & acqitemid & ")"
-                strSQL &= " group by h.acqitemid"
+                strSQL &= " group by h.acqitemid)"
 
         End Select
         Dim exe As New BelsaVik.Database.DbExecute
