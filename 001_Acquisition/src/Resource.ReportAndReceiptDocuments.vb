@@ -246,6 +246,8 @@ Partial Public Class Resource
 
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", Me.formId, 57, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Finally
+            objDb.CloseConn()
         End Try
 
     End Function
