@@ -286,6 +286,8 @@ Partial Public Class Resource
         Catch ex As Exception
             ' The error code reads 06.formId.129.1, and the function then returns Nothing.
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 129, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Finally
+            DbExec.CloseConn()
         End Try
     End Function
 
