@@ -15,9 +15,9 @@ Partial Public Class Resource
     Public Function Update_Bookfair(ByVal _book As AcqResourceType.Book, ByVal ACQBIBID As String, ByVal ACQITEMID As String, ByVal curQTY As Integer) As Boolean
         Dim ret As Boolean = False
         Dim GenNO As Boolean = False
-        Dim datecreate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False)
+        Dim datecreate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
         Dim createdate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd", False)
-        Dim dtime() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" "c)
+        Dim dtime() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" "c)
         Dim addmore As Boolean = False
         Dim delmore As Boolean = False
         Dim RET_CODE As Integer = -1
@@ -70,7 +70,6 @@ Partial Public Class Resource
                     strSQL &= ",patronid=" & _book.PATRONID
                     If _book.ISBOOKFAIR = 1 Then strSQL &= " ,isbookfair=1 , bookshop=" & _book.BOOKSHOP
                     strSQL &= " where acqbibid=" & ACQBIBID
-                    strSQL &= " and acqitemid in (" & ACQITEMID & ")"
                     strSQL &= " And processid = 2"
                     Cmd.CommandText = strSQL
                     Cmd.ExecuteNonQuery()
@@ -205,7 +204,6 @@ Partial Public Class Resource
                         End If
                         If _book.ISBOOKFAIR = 1 Then strSQL &= ",isbookfair=1 , bookshop=" & _book.BOOKSHOP
                         strSQL &= " where acqbibid=" & ACQBIBID
-                        strSQL &= " and acqitemid in (" & ACQITEMID & ")"
                         strSQL &= " and processid=2"
                         Cmd.CommandText = strSQL
                         Cmd.ExecuteNonQuery()
