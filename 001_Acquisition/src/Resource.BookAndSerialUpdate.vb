@@ -39,11 +39,11 @@ Partial Public Class Resource
         Dim ret As Boolean = False
         Dim IndexAdd As Boolean = False
 
-        Dim strDate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1")
+        Dim strDate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1")
         Dim strDate2 As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd")
         ' Splitting on the space puts the date part in arrDate(0) and the time part in arrDate(1).
         ' Both are passed to addItem.
-        Dim arrDate() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" ")
+        Dim arrDate() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" ")
 
         Dim bCheckNum As Boolean = False
         Dim ckIndexRemove As Boolean = False
