@@ -17,10 +17,10 @@ Partial Public Class Resource
     ''' </summary>
     Public Function Update_Media(ByVal _book As AcqResourceType.Media, ByVal ACQBIBID As String, ByVal ACQITEMID As String, ByVal curQTY As Integer) As Boolean
         Dim isAuthError As Boolean = False
-        Dim currentDate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1")
+        Dim currentDate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1")
         Dim dateProcess As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd")
         ' The date and time parts are passed separately to addItem for each new copy.
-        Dim dateTime() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" ")
+        Dim dateTime() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" ")
 
         Dim brIndex As Boolean = False
         Dim briRemoveIndex As Boolean = False
