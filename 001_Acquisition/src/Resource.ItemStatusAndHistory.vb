@@ -152,6 +152,11 @@ Partial Public Class Resource
             dtb = db.GetRows(strSQL)
 
             If dtb Is Nothing OrElse dtb.Rows.Count = 0 Then
+                If dtb Is Nothing Then
+                    dtb = New DataTable
+                    dtb.Columns.Add("mattypeid")
+                    dtb.Columns.Add("mattypename")
+                End If
                 dtb.Rows.Add("1", "Book")
             End If
 
@@ -180,6 +185,11 @@ Partial Public Class Resource
             dtb = db.GetRows(strSQL)
 
             If dtb Is Nothing OrElse dtb.Rows.Count = 0 Then
+                If dtb Is Nothing Then
+                    dtb = New DataTable
+                    dtb.Columns.Add("mattypeid")
+                    dtb.Columns.Add("mattypename")
+                End If
                 dtb.Rows.Add("1", "Book")
             End If
 
