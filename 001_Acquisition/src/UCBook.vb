@@ -215,17 +215,17 @@ Public Class UcBook
     End Sub
 
     Private Sub txtAuthor_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAuthor.MouseHover
-        Dim tp As New ToolTip
+        Dim tp As ToolTip = ToolTip1
         tp.SetToolTip(txtAuthor, MessageLanguage.getMessage(Me.GetType, "ระบุชื่อผู้แต่ง (กรณีมีผู้แต่งมากกว่า 1 คน ใช้ ""และ"" ในการเชื่อม)"))
     End Sub
 
     Private Sub txtISBN_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtISBN.MouseHover
-        Dim tp As New ToolTip
+        Dim tp As ToolTip = ToolTip1
         tp.SetToolTip(txtISBN, MessageLanguage.getMessage(Me.GetType, "ระบุ ISBN ไม่เกิน 13 หลัก Ex.xxxxxxxxxxxxx"))
     End Sub
 
     Private Sub txtEdition_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtEdition.MouseHover
-        Dim tp As New ToolTip
+        Dim tp As ToolTip = ToolTip1
         tp.SetToolTip(txtEdition, MessageLanguage.getMessage(Me.GetType, "ครั้งที่พิมพ์ กรณีที่ไม่ระบุครั้งที่พิมพ์บนหน้าปก ให้ระบุครั้งที่พิมพ์เป็น 1"))
     End Sub
 
@@ -373,6 +373,7 @@ Public Class UcBook
             ' Reload so a newly added publisher appears in the list.
             Call Load_BookPublisher()
         End If
+        frm.Dispose()
     End Sub
     Private Sub btnRate_Click(sender As Object, e As EventArgs) Handles btnRate.Click
         Dim dlgC As New DlgCurrency
@@ -384,9 +385,10 @@ Public Class UcBook
                 txtNetprice.Text = CDbl(dlgC._Currency).ToString("#,##0.00")
             End If
         End If
+        dlgC.Dispose()
     End Sub
     Private Sub btnRate_MouseHover(sender As Object, e As EventArgs) Handles btnRate.MouseHover
-        ' Uses the shared ToolTip1, not a new ToolTip per hover like the text boxes do.
+        ' Uses the shared ToolTip1, like the text boxes do.
         ToolTip1.Show("Exchange Rate", btnRate)
     End Sub
 End Class
