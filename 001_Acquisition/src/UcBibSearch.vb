@@ -241,7 +241,7 @@ Public Class UcBibSearch
                 strSQL += " and b.bibid=isbn.bibid"
                 strSQL += " and i.bibid=bib.bibid"
                 strSQL += " and i.barcode is not null"
-                strSQL += " and b.patronid=u.userid and u.memberid=pt.memberid"
+                strSQL += " and b.patronid=pt.memberid and u.memberid=pt.memberid"
                 strSQL += " and i.itemid=ai.itemid"
                 strSQL += " and i.itemstatusid=st.itemstatusid"
 
@@ -255,7 +255,7 @@ Public Class UcBibSearch
                 strSQL += " and b.bibid=isbn.bibid"
                 strSQL += " and i.bibid=bib.bibid"
                 strSQL += " and i.barcode is not null"
-                strSQL += " and b.patronid=u.userid and u.memberid=pt.memberid"
+                strSQL += " and b.patronid=pt.memberid and u.memberid=pt.memberid"
                 strSQL += " and i.itemid=ai.itemid"
                 strSQL += " and i.itemstatusid=st.itemstatusid"
 
@@ -428,7 +428,7 @@ Public Class UcBibSearch
             Case Keys.Enter
                 If txtPage.Text = "" Then Exit Sub
                 Me.Cursor = Cursors.WaitCursor
-                Load_ReportDoc(CInt(txtPage.Text) - 1)
+                Load_ReportDoc(Math.Max(CInt(txtPage.Text) - 1, 0))
                 Me.Cursor = Cursors.Default
         End Select
     End Sub
