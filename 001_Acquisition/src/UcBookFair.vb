@@ -260,15 +260,15 @@ Public Class UcBookFair
 #End Region
 #Region "Mouse Hover"
     Private Sub txtAuthor_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAuthor.MouseHover
-        Dim toolTip1 As New ToolTip()
+        Dim toolTip1 As ToolTip = Me.ToolTip1
         toolTip1.SetToolTip(Me.txtAuthor, MessageLanguage.getMessage(Me.GetType, "ระบุชื่อผู้แต่ง (กรณีมีผู้แต่งมากกว่า 1 คน ใช้ ""และ"" ในการเชื่อม)"))
     End Sub
     Private Sub txtISBN_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtISBN.MouseHover
-        Dim toolTip1 As New ToolTip()
+        Dim toolTip1 As ToolTip = Me.ToolTip1
         toolTip1.SetToolTip(Me.txtISBN, MessageLanguage.getMessage(Me.GetType, "ระบุ ISBN ไม่เกิน 13 หลัก Ex.xxxxxxxxxxxxx"))
     End Sub
     Private Sub txtEdition_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtEdition.MouseHover
-        Dim toolTip1 As New ToolTip()
+        Dim toolTip1 As ToolTip = Me.ToolTip1
         toolTip1.SetToolTip(Me.txtEdition, MessageLanguage.getMessage(Me.GetType, "ครั้งที่พิมพ์ กรณีที่ไม่ระบุครั้งที่พิมพ์บนหน้าปก ให้ระบุครั้งที่พิมพ์เป็น 1"))
     End Sub
 
@@ -416,15 +416,15 @@ Public Class UcBookFair
 
     Private Sub btnAddPublisher_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAddPublisher.Click
         ' The list is reloaded only when the dialog returns OK.
-        With New FrmAddVendor(False, True, False, False, False, False)
-            If .ShowDialog() = DialogResult.OK Then
+        Using dlg As New FrmAddVendor(False, True, False, False, False, False)
+            If dlg.ShowDialog() = DialogResult.OK Then
                 Load_BookPublisher()
             End If
-        End With
+        End Using
     End Sub
 
     Private Sub btnRate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRate.Click
-        Dim frmCurr As New DlgCurrency
+        Using frmCurr As New DlgCurrency
         If frmCurr.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' A rate result of zero leaves both prices unchanged. Any other result replaces both,
             ' discarding a net price entered earlier.
@@ -433,6 +433,7 @@ Public Class UcBookFair
                 Me.txtNetprice.Text = CDbl(frmCurr._Currency).ToString("#,##0.00")
             End If
         End If
+        End Using
     End Sub
     Private Sub btnRate_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRate.MouseHover
         ' Uses the designer's ToolTip1 instead of creating a new ToolTip on each hover.
@@ -440,11 +441,11 @@ Public Class UcBookFair
     End Sub
 
     Private Sub btnAddBookShop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddBookShop.Click
-        With New FrmAddVendor(False, False, True, False, False, False)
-            If .ShowDialog() = DialogResult.OK Then
+        Using dlg As New FrmAddVendor(False, False, True, False, False, False)
+            If dlg.ShowDialog() = DialogResult.OK Then
                 Load_BookShop()
             End If
-        End With
+        End Using
     End Sub
 
 #End Region
