@@ -237,6 +237,7 @@ Public Class UcBudgetStatistic
     End Function
     Private Sub tsbPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbPrint.Click
         Me.Cursor = Cursors.WaitCursor
+        Try
         Dim dt As New DataTable
         Dim checklocation As Boolean = False
         Dim title As String = MessageLanguage.getMessage(Me.GetType(), "สถิติการสั่งซื้อ")
@@ -288,7 +289,10 @@ Public Class UcBudgetStatistic
         Dim strDoc As FrmShowDocument = New FrmShowDocument(dt, FrmShowDocument.Doc.statbudget)
         If strDoc.ShowDialog = DialogResult.OK Then
         End If
-        ' The cursor goes back to normal only after the report dialog closes.
+        strDoc.Dispose()
+        Finally
+        ' The cursor goes back to normal after the report dialog closes or when the print stops on an exception.
         Me.Cursor = Cursors.Default
+        End Try
     End Sub
 End Class
