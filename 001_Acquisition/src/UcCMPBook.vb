@@ -194,16 +194,13 @@ Public Class UcCMPBook
     End Sub
 
     Private Sub txtAuthor_MouseHover(sender As Object, e As EventArgs) Handles txtAuthor.MouseHover
-        Dim hoverTip As New ToolTip()
-        hoverTip.SetToolTip(txtAuthor, getMessage(Me.GetType, "ระบุชื่อผู้แต่ง (กรณีมีผู้แต่งมากกว่า 1 คน ใช้ ""และ"" ในการเชื่อม)"))
+        ToolTip1.SetToolTip(txtAuthor, getMessage(Me.GetType, "ระบุชื่อผู้แต่ง (กรณีมีผู้แต่งมากกว่า 1 คน ใช้ ""และ"" ในการเชื่อม)"))
     End Sub
     Private Sub txtISBN_MouseHover(sender As Object, e As EventArgs) Handles txtISBN.MouseHover
-        Dim hoverTip As New ToolTip()
-        hoverTip.SetToolTip(txtISBN, getMessage(Me.GetType, "ระบุ ISBN ไม่เกิน 13 หลัก Ex.xxxxxxxxxxxxx"))
+        ToolTip1.SetToolTip(txtISBN, getMessage(Me.GetType, "ระบุ ISBN ไม่เกิน 13 หลัก Ex.xxxxxxxxxxxxx"))
     End Sub
     Private Sub txtEdition_MouseHover(sender As Object, e As EventArgs) Handles txtEdition.MouseHover
-        Dim hoverTip As New ToolTip()
-        hoverTip.SetToolTip(txtEdition, getMessage(Me.GetType, "ครั้งที่พิมพ์ กรณีที่ไม่ระบุครั้งที่พิมพ์บนหน้าปก ให้ระบุครั้งที่พิมพ์เป็น 1"))
+        ToolTip1.SetToolTip(txtEdition, getMessage(Me.GetType, "ครั้งที่พิมพ์ กรณีที่ไม่ระบุครั้งที่พิมพ์บนหน้าปก ให้ระบุครั้งที่พิมพ์เป็น 1"))
     End Sub
 
     Private Sub txtISBN_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtISBN.KeyPress
@@ -272,22 +269,24 @@ Public Class UcCMPBook
     End Sub
 
     Private Sub btnAddPublisher_Click(sender As Object, e As EventArgs) Handles btnAddPublisher.Click
-        Dim frmvendor As New FrmAddVendor(False, True, False, False, False, False)
+        Using frmvendor As New FrmAddVendor(False, True, False, False, False, False)
         ' The list is reloaded only when the dialog returns OK, so a cancelled dialog keeps the
         ' current selection.
         If frmvendor.ShowDialog() = Windows.Forms.DialogResult.OK Then
             'ReLoad Publisher
             Load_BookPublisher()
         End If
+        End Using
     End Sub
 
     Private Sub btnAddVendor_Click(sender As Object, e As EventArgs) Handles btnAddVendor.Click
-        Dim frmvendor As New FrmAddVendor(False, False, False, True, False, False)
+        Using frmvendor As New FrmAddVendor(False, False, False, True, False, False)
         ' The list is reloaded only when the dialog returns OK. A reload resets the donor
         ' selection to VDID "0".
         If frmvendor.ShowDialog() = Windows.Forms.DialogResult.OK Then
             'ReLoad
             Load_Doner()
         End If
+        End Using
     End Sub
 End Class
