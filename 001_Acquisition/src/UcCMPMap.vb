@@ -234,19 +234,19 @@ Public Class UcCMPMap
     End Sub
 
     Private Sub txtAuthor_MouseHover(sender As Object, e As EventArgs) Handles txtAuthor.MouseHover
-        Dim objToolTip As ToolTip = New ToolTip
+        Dim objToolTip As ToolTip = ToolTip1
         objToolTip.SetToolTip(Me.txtAuthor, MessageLanguage.getMessage(Me.GetType, "ระบุชื่อผู้แต่ง (กรณีมีผู้แต่งมากกว่า 1 คน ใช้ ""และ"" ในการเชื่อม)"))
 
     End Sub
 
     Private Sub txtISBN_MouseHover(sender As Object, e As EventArgs) Handles txtISBN.MouseHover
-        Dim objToolTip As ToolTip = New ToolTip
+        Dim objToolTip As ToolTip = ToolTip1
         objToolTip.SetToolTip(Me.txtISBN, MessageLanguage.getMessage(Me.GetType, "ระบุ ISBN ไม่เกิน 13 หลัก Ex.xxxxxxxxxxxxx"))
 
     End Sub
 
     Private Sub txtEdition_MouseHover(sender As Object, e As EventArgs) Handles txtEdition.MouseHover
-        Dim objToolTip As ToolTip = New ToolTip
+        Dim objToolTip As ToolTip = ToolTip1
         objToolTip.SetToolTip(Me.txtEdition, MessageLanguage.getMessage(Me.GetType, "ครั้งที่พิมพ์ กรณีที่ไม่ระบุครั้งที่พิมพ์บนหน้าปก ให้ระบุครั้งที่พิมพ์เป็น 1"))
     End Sub
 
@@ -340,19 +340,21 @@ Public Class UcCMPMap
     End Sub
 
     Private Sub btnAddPublisher_Click(sender As Object, e As EventArgs) Handles btnAddPublisher.Click
-        Dim frmAdd As New FrmAddVendor(False, True, False, False, False, False)
+        Using frmAdd As New FrmAddVendor(False, True, False, False, False, False)
         If frmAdd.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' Only the publisher list is reloaded. Rebinding resets the selection to "0", so the
             ' user's earlier choice is lost and the newly added entry is not selected.
             Call Load_BookPublisher()
         End If
+        End Using
     End Sub
 
     Private Sub btnAddVendor_Click(sender As Object, e As EventArgs) Handles btnAddVendor.Click
-        Dim frmAdd As New FrmAddVendor(False, False, False, True, False, False)
+        Using frmAdd As New FrmAddVendor(False, False, False, True, False, False)
         If frmAdd.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' Only the donor list is reloaded, and the selection is reset to "0" in the same way.
             Call Load_Doner()
         End If
+        End Using
     End Sub
 End Class
