@@ -222,17 +222,14 @@ Public Class UcCMPMedia
     End Sub
 
     Private Sub txtAuthor_MouseHover(sender As Object, e As EventArgs) Handles txtAuthor.MouseHover
-        Dim toolTip1 As New ToolTip()
         toolTip1.SetToolTip(txtAuthor, MessageLanguage.getMessage(Me.GetType(), "ระบุชื่อผู้แต่ง (กรณีมีผู้แต่งมากกว่า 1 คน ใช้ ""และ"" ในการเชื่อม)"))
     End Sub
 
     Private Sub txtISBN_MouseHover(sender As Object, e As EventArgs) Handles txtISBN.MouseHover
-        Dim toolTip1 As New ToolTip()
         toolTip1.SetToolTip(txtISBN, MessageLanguage.getMessage(Me.GetType(), "ระบุ ISBN ไม่เกิน 13 หลัก Ex.xxxxxxxxxxxxx"))
     End Sub
 
     Private Sub txtEdition_MouseHover(sender As Object, e As EventArgs) Handles txtEdition.MouseHover
-        Dim toolTip1 As New ToolTip()
         toolTip1.SetToolTip(txtEdition, MessageLanguage.getMessage(Me.GetType(), "ครั้งที่พิมพ์ กรณีที่ไม่ระบุครั้งที่พิมพ์บนหน้าปก ให้ระบุครั้งที่พิมพ์เป็น 1"))
     End Sub
 
@@ -330,20 +327,22 @@ Public Class UcCMPMedia
     End Sub
 
     Private Sub btnAddPublisher_Click(sender As Object, e As EventArgs) Handles btnAddPublisher.Click
-        Dim frmAddPublisher = New FrmAddVendor(False, True, False, False, False, False)
+        Using frmAddPublisher = New FrmAddVendor(False, True, False, False, False, False)
         If frmAddPublisher.ShowDialog() = DialogResult.OK Then
             ' The list reloads only when the dialog returns OK. The reload resets the selection to
             ' "0", so a newly added publisher is not selected.
             Load_BookPublisher()
         End If
+        End Using
     End Sub
 
     Private Sub btnAddVendor_Click(sender As Object, e As EventArgs) Handles btnAddVendor.Click
-        Dim frmAddVendor = New FrmAddVendor(False, False, False, True, False, False)
+        Using frmAddVendor = New FrmAddVendor(False, False, False, True, False, False)
         If frmAddVendor.ShowDialog() = DialogResult.OK Then
             ' Same as the publisher button: the reload resets the donor choice to "0".
             Load_Doner()
         End If
+        End Using
     End Sub
 
 End Class
