@@ -515,20 +515,19 @@ Public Class FrmCreateCashRequistion
     Private Sub tsbDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbDel.Click
         Try
             Dim List As New ArrayList
+            Dim del As Integer = 0
             For Each obj As DataGridViewRow In dgvSuggestion.Rows
                 If CBool(obj.Cells(0).Value) = True Then
                     List.Add(obj.Cells("Colacqbibid").Value.ToString)
+                    del = obj.Index
                 End If
             Next
             If List.Count = 0 Then
                 MessageBox.Show(getMessage("เลือกรายการทรัพยากรที่ต้องการลบออกจากใบขอเบิกเงินสด"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If
-            Dim del As Integer = 0
 
-            ' Removes the current row. dgvSuggestion_Click leaves only the current row checked, so
-            ' the checked-row list only serves to make sure something was selected.
-            del = dgvSuggestion.CurrentRow.Index
+            ' Removes the checked row. dgvSuggestion_Click leaves only the clicked row checked.
             dgvSuggestion.Rows.RemoveAt(del)
             ' Grid rows and Rdt rows are filled in the same order, so removing the same index
             ' keeps both aligned. btnSave_Click looks items up in Rdt by acqbibid.
