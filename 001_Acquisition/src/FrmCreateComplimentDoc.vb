@@ -143,9 +143,9 @@ Public Class FrmCreateComplimentDoc
     Private Function Insert_AcqItem() As Boolean
         Dim bib_pid As Integer = -1
         Dim ischeck As Boolean = False
-        Dim serverdatetime As String = Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False)
+        Dim serverdatetime As String = Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
         Dim serverdate As String = Dates.DateTime.GetServerDateTime("yyMMdd", False)
-        Dim serverTimeParts As String() = Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" "c)
+        Dim serverTimeParts As String() = Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" "c)
         Dim resourceid As String = ""
         Dim bib_id As String = "", acqbib_id As String = "", bibtitle As String = "", bibcall As String = "", acqid As Integer = 2
         Dim acqitem As String = "", sql As String = ""
@@ -176,6 +176,7 @@ Public Class FrmCreateComplimentDoc
         Dim planningyear As String = ""
         Dim ResourceType As String = "CMP"
         Dim patronid As String = ""
+        Dim bibList As New ArrayList
         Dim conn As New OracleConnection
         Dim db As New DbExecute
         With db
@@ -325,11 +326,14 @@ Public Class FrmCreateComplimentDoc
                                     oraCmd.Parameters.Clear()
                                 End If
                             Next
+                            If Not bibList.Contains(bib_id) Then bibList.Add(bib_id)
                         Next
                     End If
                     oraTransc.Commit()
                     db.CloseConn(conn)
-                    objItem.Add_Index(bib_id)
+                    For Each idxBib As String In bibList
+                        objItem.Add_Index(idxBib)
+                    Next
                     Return True
                 Catch ex As Exception
                     oraTransc.Rollback()
@@ -388,7 +392,7 @@ Public Class FrmCreateComplimentDoc
                     'end table lib_acqcmpdoc
                     Dim sgid As String
                     'table lib_acqcmpitem
-                    For Each sgid In ACQITEMList
+                    For Each sgid In CMPLIST
                         strSQL = "INSERT INTO LIB_ACQCMPITEM(CMPID,ACQITEMID)"
                         strSQL &= " VALUES("
                         strSQL &= cmpid & ""
