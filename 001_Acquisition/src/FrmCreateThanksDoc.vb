@@ -50,6 +50,7 @@ Public Class FrmCreateThanksDoc
             txtDocNo.Text = "ที่ " & _THKID
             txtRefDoc.Text = "ที่ " & _THKID
         End If
+        If LocalSettings.Default.SysCulture.ToString = "en" Then rdbEN.Checked = True
         Load_Doc()
         Load_ThanksTemplate()
         Load_ACQITEM(strList)
@@ -68,6 +69,7 @@ Public Class FrmCreateThanksDoc
             txtDocNo.Text = "ที่ " & _THKID
             txtRefDoc.Text = "ที่ " & _THKID
         End If
+        If LocalSettings.Default.SysCulture.ToString = "en" Then rdbEN.Checked = True
         Load_Doc()
         Load_ThanksTemplate()
         If dDT Is Nothing OrElse dDT.Rows.Count = 0 Then
@@ -93,7 +95,7 @@ Public Class FrmCreateThanksDoc
     End Sub
     Private Sub Load_Doc()
         Try
-            If rdbEN.Checked = True Or LocalSettings.Default.SysCulture.ToString = "en" Then
+            If rdbEN.Checked = True Then
                 DocDT = objDoc.GetDocTemplate("thanks-EN", "1")
             Else
                 DocDT = objDoc.GetDocTemplate("thanks-TH", "1")
@@ -195,7 +197,7 @@ Public Class FrmCreateThanksDoc
         Dim isview As Boolean = False
         Dim tmpDateTime As String = GetServerDateTime("yyyyMMddhh24miss.ff1", False)
         Dim tmpTransID As String = GetServerDateTime("yyMMdd", False)
-        Dim tmpDate() As String = GetServerDateTime("yyyyMMdd hhmmss", True).Split(" "c)
+        Dim tmpDate() As String = GetServerDateTime("yyyyMMdd hh24miss", True).Split(" "c)
         Dim ACQBIBID As String = "", bibid As String = "", MATTYPEID As String = "", BIBITEMID As String = ""
         Dim PROCESSID As Integer = 2, ACQITEMID As String = "", ITEMPRICE As String = "", NETPRICE As String = ""
         Dim DISCOUNT As String = "", PATRONID As String = "", REASON As String = ""
@@ -215,6 +217,7 @@ Public Class FrmCreateThanksDoc
         Dim cpyno As Integer = 0
         Dim SGREPEATFLAG As String = ""
         Dim REPEATNOTE As String = ""
+        Dim bibList As New ArrayList
 
         Dim db As New DbExecute
         Dim cn As New OracleConnection
@@ -403,6 +406,7 @@ Public Class FrmCreateThanksDoc
                                 cmd.Parameters.Clear()
                             End If
                         Next
+                        If Not bibList.Contains(bibid) Then bibList.Add(bibid)
 
                     Next
                 End If
@@ -410,7 +414,9 @@ Public Class FrmCreateThanksDoc
 
                 db.CloseConn(cn)
 
-                objItem.Add_Index(bibid)
+                For Each idxBib As String In bibList
+                    objItem.Add_Index(idxBib)
+                Next
                 Return True
 
             Catch ex As Exception
@@ -460,6 +466,7 @@ Public Class FrmCreateThanksDoc
 
 
                 For Each svRow As DataGridViewRow In dgvSuggestion.Rows
+                    If CBool(svRow.Cells(0).Value) = False Then Continue For
                     strSQL = "INSERT INTO LIB_ACQthkITEM(THKID,ACQITEMID)"
                     strSQL &= " VALUES("
                     strSQL &= _THKID & ""
@@ -552,7 +559,7 @@ Public Class FrmCreateThanksDoc
                         strCMPLIST &= sgid.ToString & ","
                     Next
                     strCMPLIST = Mid(strCMPLIST, 1, Len(strCMPLIST) - 1)
-                    Insert_AcqItem()
+                    If Not Insert_AcqItem() Then Exit Sub
                 End If
 
 
@@ -566,8 +573,7 @@ Public Class FrmCreateThanksDoc
                         Dim strThaHavedDOCID As String = ""
 
 
-                        strSQL = "SELECT nvl(max(THKID),0) FROM lib_acqthkdoc"
-                        strThaHavedDOCID = db.GetResult(strSQL)
+                        strThaHavedDOCID = _THKID
 
                         Dim dt As New DataTable
                         dt = objDoc.GetDocument("thk", "", True, strThaHavedDOCID, "", 0, "", acqSort.Defaultvalue)
@@ -690,14 +696,12 @@ Public Class FrmCreateThanksDoc
 
 
     Private Sub rdbTH_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdbTH.CheckedChanged
+        Load_Doc()
         Load_ThanksTemplate()
     End Sub
 
     Private Sub rdbEN_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdbEN.CheckedChanged
-        Load_ThanksTemplate()
-    End Sub
-
-    Private Sub txtDocNo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDocNo.Leave
+        Load_Doc()
         Load_ThanksTemplate()
     End Sub
 
