@@ -760,4 +760,31 @@ Public Class AcqJobTests
         Dim asked = SelectForOrder(acqbibid)
         Assert.True(Scalar("select count(*) from lib_acqitem where acqbibid = :b and processid = 301 and acqtypeid = 4", New SQLParam(":b", acqbibid)) = "1", String.Join(" | ", asked))
     End Sub
+    <Fact>
+    Public Sub A15_RequisitionOverItsBudgetsBalanceCannotBeSavedUnderTheCashLimit()
+        ' A title dearer than every budget's estimated balance, within a cash limit raised above it.
+        db.Execute("insert into lib_acqsuggestion (sgid, sgtitle, sgauthor, sgisbn, sgpublisher, sgyear, sgedition, sgquantity, sgprice, sgnetprice, sgreason, sgdate, sgtime, sgstatus, confirmflag, sgrepeatflag, suggestuserid, locationid, mattypeid, mediatype, langcode, prioid, upid, unit) values (33, 'สารานุกรมศิลปะไทย', 'ผู้แต่ง', '', 2, '2568', '1', 1, 400000, 400000, 'อ่านประกอบ', '25691220', '100000', 1, 1, 0, 2001, 1, 1, 0, 'tha', 3, 1, 'ชุด')")
+        db.Execute("update lib_acqcashpolicy set normallimit = 1000000")
+        Try
+            Dim acqbibid As String = Nothing
+            Dim form = OpenCashFor("33", acqbibid)
+            Dim saveable As Boolean = True
+            Dim fill = New Dictionary(Of String, Action(Of Form)) From {
+                {"FrmCreateCashRequistion", Sub(d)
+                                                Session.Raise(d, "btnSelectBudget_Click", Nothing, EventArgs.Empty)
+                                                saveable = Field(Of Button)(d, "btnSave").Enabled
+                                                d.Close()
+                                            End Sub},
+                {"DlgSelectBudget2", Sub(d)
+                                         Dim g = Field(Of DataGridView)(d, "tgvBudget")
+                                         g.CurrentCell = g.Rows(0).Cells(0)
+                                         Session.Raise(d, "btnOK_Click", Nothing, EventArgs.Empty)
+                                     End Sub}}
+            Dim asked = Run("Yes", Sub() Session.Raise(Field(Of UserControl)(form, "objCashResource"), "btnCashReq_Click", Nothing, EventArgs.Empty), fill)
+            form.Close()
+            Assert.True(asked.Contains("FrmCreateCashRequistion") AndAlso Not saveable, String.Join(" | ", asked))
+        Finally
+            db.Execute("update lib_acqcashpolicy set normallimit = 10000")
+        End Try
+    End Sub
 End Class

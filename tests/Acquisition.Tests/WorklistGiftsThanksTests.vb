@@ -275,4 +275,43 @@ Public Class WorklistGiftsThanksTests
         Dim found = New Global.Acquisition.ACQ_RECORD().Duplicatecheck("", "วิมล พงศ์พิพัฒน์", "")
         Assert.Contains("b00000100", found.Cast(Of String))
     End Sub
+    <Fact>
+    Public Sub A17_GiftUntickedOnTheLetterStaysWaitingAndTheLetterNotSentMarksItsGiftNotReceived()
+        Dim form = Open("Node42")
+        Dim list = Field(Of TabPage)(form, "TabPage5").Controls(0)
+        For Each title In {"ผ้าทอพื้นเมือง", "Hand-woven Cloth"}
+            Run("Yes", Sub() Session.Raise(list, "tsbNew_Click", Nothing, EventArgs.Empty),
+                New Dictionary(Of String, Action(Of Form)) From {{"DlgAddCompliment", NewGift(title)}})
+        Next
+        For Each r As DataGridViewRow In Field(Of DataGridView)(list, "dgvSuggestion").Rows
+            r.Cells(0).Value = {"ผ้าทอพื้นเมือง / สมศรี รักอ่าน", "Hand-woven Cloth / สมศรี รักอ่าน"}.Contains(CStr(r.Cells("ColitemTitle").Value))
+        Next
+        ' The second gift is unticked on the letter.
+        Dim letter = New Dictionary(Of String, Action(Of Form)) From {
+            {"FrmCreateThanksDoc", Sub(d)
+                                       Field(Of DataGridView)(d, "dgvSuggestion").Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ColitemTitle").Value) = "Hand-woven Cloth / สมศรี รักอ่าน").Cells(0).Value = False
+                                       Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                       If d.Visible Then d.Close()
+                                   End Sub}}
+        Dim asked = Run("Yes", Sub() Session.Raise(list, "btnCompliment_Click", Nothing, EventArgs.Empty), letter)
+        form.Close()
+        Dim thkid = Scalar("select max(thkid) from lib_acqthkdoc where vdid = 3")
+        Assert.True(Scalar("select count(*) from lib_acqthkitem where thkid = :t", New SQLParam(":t", thkid)) = "1", String.Join(" | ", asked))
+        Assert.Equal("1", Scalar("select sgstatus from lib_acqcmpresource where sgtitle = 'Hand-woven Cloth'"))
+        ' The letter recorded as not sent marks its gift not received (506).
+        form = Open("Node42")
+        Dim waiting = Field(Of TabPage)(form, "TabPage1").Controls(0)
+        Dim grid = Field(Of DataGridView)(waiting, "dgvList")
+        grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) Convert.ToString(DirectCast(r.DataBoundItem, DataRowView)("thkid")) = thkid).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+        Dim send = New Dictionary(Of String, Action(Of Form)) From {
+            {"FrmSendDoc", Sub(d)
+                               Field(Of TextBox)(d, "txtDocNo").Text = "ขค 0017"
+                               Field(Of RadioButton)(d, "rdbNoSend").Checked = True
+                               Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                               If d.Visible Then d.Close()
+                           End Sub}}
+        asked = Run("OK", Sub() Session.Raise(waiting, "SendDocument", Nothing, EventArgs.Empty), send)
+        form.Close()
+        Assert.True(Scalar("select count(*) from lib_acqitem i join lib_acqcreatehistory h on h.acqitemid = i.acqitemid join lib_acqthkitem t on t.acqitemid = h.sgid where h.crtypeid = 8 and t.thkid = :t and i.processid = 506", New SQLParam(":t", thkid)) = "3", String.Join(" | ", asked))
+    End Sub
 End Class
