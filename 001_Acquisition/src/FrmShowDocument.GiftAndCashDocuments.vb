@@ -39,11 +39,9 @@ Partial Public Class FrmShowDocument
             dr.Item("cmpsubject") = System.Text.RegularExpressions.Regex.Unescape(Replace(subject + docInfo.Rows(i).Item("cmpsubject").ToString, "<br>", "\r\n"))
             dr.Item("cmpto") = System.Text.RegularExpressions.Regex.Unescape(Replace(docto + docInfo.Rows(i).Item("cmpto").ToString, "<br>", "\r\n"))
             dr.Item("cmpfooter") = docInfo.Rows(i).Item("cmpfooter").ToString
-            ' VB does not read backslash escapes in string literals, so "<br>" first becomes the
-            ' four characters \r\n and Regex.Unescape turns them into CR LF. "<tab>" then becomes
-            ' eight literal \t pairs, and the second Unescape makes them eight tab characters.
-            ' Without each Unescape, the backslash text would print as is.
-            dr.Item("cmpbody") = System.Text.RegularExpressions.Regex.Unescape(Replace(System.Text.RegularExpressions.Regex.Unescape(Replace(docInfo.Rows(i).Item("cmpbody").ToString, "<br>", "\r\n")), "<tab>", "\t\t\t\t\t\t\t\t"))
+            ' "<br>" becomes CR LF and "<tab>" eight tab characters. Any backslash stored in the
+            ' body is kept as it is.
+            dr.Item("cmpbody") = Replace(Replace(docInfo.Rows(i).Item("cmpbody").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
 
             dr.Item("cmppatron") = System.Text.RegularExpressions.Regex.Unescape(Replace(docInfo.Rows(i).Item("cmppatron").ToString, "<br>", "\r\n"))
             dr.Item("cmpposition") = System.Text.RegularExpressions.Regex.Unescape(Replace(docInfo.Rows(i).Item("cmpposition").ToString, "<br>", "\r\n"))
@@ -146,9 +144,9 @@ Partial Public Class FrmShowDocument
             dr.Item("thksubject") = System.Text.RegularExpressions.Regex.Unescape(Replace(subject + docInfo.Rows(i).Item("thksubject").ToString, "<br>", "\r\n"))
             dr.Item("thkto") = System.Text.RegularExpressions.Regex.Unescape(Replace(docto + docInfo.Rows(i).Item("thkto").ToString, "<br>", "\r\n"))
             dr.Item("thkfooter") = System.Text.RegularExpressions.Regex.Unescape(Replace(docInfo.Rows(i).Item("thkfooter").ToString, "<br>", "\r\n"))
-            ' [LIST] is swapped in before the <br> and escape steps, so the item titles also go
-            ' through both Unescape passes. ArabicToThai then runs over the whole finished body.
-            dr.Item("thkbody") = objClass.ArabicToThai(System.Text.RegularExpressions.Regex.Unescape(Replace(System.Text.RegularExpressions.Regex.Unescape(Replace(Replace(docInfo.Rows(i).Item("thkbody").ToString, "[LIST]", items), "<br>", "\r\n")), "<tab>", "\t\t\t\t\t\t\t\t")))
+            ' [LIST] is swapped in before the <br> and <tab> steps. ArabicToThai then runs over the
+            ' whole finished body.
+            dr.Item("thkbody") = objClass.ArabicToThai(Replace(Replace(Replace(docInfo.Rows(i).Item("thkbody").ToString, "[LIST]", items), "<br>", vbCrLf), "<tab>", StrDup(8, vbTab)))
             dr.Item("thkpatron") = System.Text.RegularExpressions.Regex.Unescape(Replace(docInfo.Rows(i).Item("thkpatron").ToString, "<br>", "\r\n"))
             dr.Item("thkposition") = System.Text.RegularExpressions.Regex.Unescape(Replace(docInfo.Rows(i).Item("thkposition").ToString, "<br>", "\r\n"))
             dr.Item("title") = docInfo.Rows(i).Item("itemTitle").ToString
@@ -217,7 +215,7 @@ Partial Public Class FrmShowDocument
             dr.Item("thksubject") = System.Text.RegularExpressions.Regex.Unescape(Replace(subject + docInfo.Rows(i).Item("thksubject").ToString, "<br>", "\r\n"))
             dr.Item("thkto") = System.Text.RegularExpressions.Regex.Unescape(Replace(docto + docInfo.Rows(i).Item("thkto").ToString, "<br>", "\r\n"))
             dr.Item("thkfooter") = System.Text.RegularExpressions.Regex.Unescape(Replace(docInfo.Rows(i).Item("thkfooter").ToString, "<br>", "\r\n"))
-            dr.Item("thkbody") = System.Text.RegularExpressions.Regex.Unescape(Replace(System.Text.RegularExpressions.Regex.Unescape(Replace(docInfo.Rows(i).Item("thkbody").ToString, "<br>", "\r\n")), "<tab>", "\t\t\t\t\t\t\t\t"))
+            dr.Item("thkbody") = Replace(Replace(docInfo.Rows(i).Item("thkbody").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
 
             dr.Item("thkpatron") = System.Text.RegularExpressions.Regex.Unescape(Replace(docInfo.Rows(i).Item("thkpatron").ToString, "<br>", "\r\n"))
             dr.Item("thkposition") = System.Text.RegularExpressions.Regex.Unescape(Replace(docInfo.Rows(i).Item("thkposition").ToString, "<br>", "\r\n"))
@@ -289,7 +287,7 @@ Partial Public Class FrmShowDocument
 
             dr.Item("brcid") = no + docInfo.Rows(i).Item("brcid").ToString
             dr.Item("sumqty") = docInfo.Rows(i).Item("sumqty").ToString
-            dr.Item("body") = System.Text.RegularExpressions.Regex.Unescape(Replace(System.Text.RegularExpressions.Regex.Unescape(Replace(docInfo.Rows(i).Item("body").ToString, "<br>", "\r\n")), "<tab>", "\t\t\t\t\t\t\t\t"))
+            dr.Item("body") = Replace(Replace(docInfo.Rows(i).Item("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
             dr.Item("docname") = System.Text.RegularExpressions.Regex.Unescape(Replace(docInfo.Rows(i).Item("docname").ToString, "<br>", "\r\n"))
             dr.Item("response") = System.Text.RegularExpressions.Regex.Unescape(Replace(docInfo.Rows(i).Item("response").ToString, "<br>", "\r\n"))
             ' When the source is empty the column is left unset, so it keeps its default value
@@ -360,7 +358,7 @@ Partial Public Class FrmShowDocument
             dr.Item("invdate") = docInfo.Rows(i).Item("invdate").ToString
             dr.Item("crtid") = no + docInfo.Rows(i).Item("crtid").ToString
             dr.Item("sumqty") = docInfo.Rows(i).Item("sumqty").ToString
-            dr.Item("body") = System.Text.RegularExpressions.Regex.Unescape(Replace(System.Text.RegularExpressions.Regex.Unescape(Replace(docInfo.Rows(i).Item("body").ToString, "<br>", "\r\n")), "<tab>", "\t\t\t\t\t\t\t\t"))
+            dr.Item("body") = Replace(Replace(docInfo.Rows(i).Item("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
             dr.Item("docname") = System.Text.RegularExpressions.Regex.Unescape(Replace(docInfo.Rows(i).Item("docname").ToString, "<br>", "\r\n"))
             dr.Item("response") = System.Text.RegularExpressions.Regex.Unescape(Replace(docInfo.Rows(i).Item("response").ToString, "<br>", "\r\n"))
             If docInfo.Rows(i).Item("responseposition").ToString <> "" Then

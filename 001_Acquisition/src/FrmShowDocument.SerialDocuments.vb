@@ -32,12 +32,9 @@ Partial Public Class FrmShowDocument
             _DocName = dt.Rows(i)("docname").ToString
             _ServerDate = dt.Rows(i)("serverdate").ToString
 
-            ' "<br>" becomes the text \r\n and "<tab>" becomes eight \t, and Regex.Unescape turns
-            ' these into real line breaks and tab characters. The body passes through Unescape
-            ' twice, so an escape made by the first pass is read again by the second. Unescape
-            ' throws ArgumentException on a backslash followed by a character it does not
-            ' recognise.
-            row("body") = Regex.Unescape(Replace(Regex.Unescape(Replace(dt.Rows(i)("body").ToString, "<br>", "\r\n")), "<tab>", "\t\t\t\t\t\t\t\t"))
+            ' "<br>" becomes a real line break and "<tab>" eight tab characters. Any backslash
+            ' stored in the body is kept as it is.
+            row("body") = Replace(Replace(dt.Rows(i)("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
             ' The docto prefix is joined before the replacement, so a "<br>" inside the prefix
             ' also becomes a line break.
             row("docto") = Regex.Unescape(Replace(docto & dt.Rows(i)("VDCONTECTPERSON").ToString, "<br>", "\r\n"))
@@ -135,7 +132,7 @@ Partial Public Class FrmShowDocument
             _DocName = dt.Rows(i)("docname").ToString
             _ServerDate = dt.Rows(i)("serverdate").ToString
 
-            row("body") = Regex.Unescape(Replace(Regex.Unescape(Replace(dt.Rows(i)("body").ToString, "<br>", "\r\n")), "<tab>", "\t\t\t\t\t\t\t\t"))
+            row("body") = Replace(Replace(dt.Rows(i)("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
             row("docto") = Regex.Unescape(Replace(docto & dt.Rows(i)("VDCONTECTPERSON").ToString, "<br>", "\r\n"))
             row("docname") = Regex.Unescape(Replace(dt.Rows(i)("docname").ToString, "<br>", "\r\n"))
             row("subject") = Regex.Unescape(Replace(subject & dt.Rows(i)("subject").ToString, "<br>", "\r\n"))
@@ -233,7 +230,7 @@ Partial Public Class FrmShowDocument
             _DocName = dt.Rows(i)("docname").ToString
             _ServerDate = dt.Rows(i)("serverdate").ToString
 
-            row("body") = Regex.Unescape(Replace(Regex.Unescape(Replace(dt.Rows(i)("body").ToString, "<br>", "\r\n")), "<tab>", "\t\t\t\t\t\t\t\t"))
+            row("body") = Replace(Replace(dt.Rows(i)("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
             row("docto") = Regex.Unescape(Replace(docto & dt.Rows(i)("VDCONTECTPERSON").ToString, "<br>", "\r\n"))
             row("docname") = Regex.Unescape(Replace(dt.Rows(i)("docname").ToString, "<br>", "\r\n"))
             row("subject") = Regex.Unescape(Replace(subject & dt.Rows(i)("subject").ToString, "<br>", "\r\n"))
@@ -317,7 +314,7 @@ Partial Public Class FrmShowDocument
             _DocName = dt.Rows(i)("docname").ToString
             _ServerDate = dt.Rows(i)("serverdate").ToString
 
-            row("body") = Regex.Unescape(Replace(Regex.Unescape(Replace(dt.Rows(i)("body").ToString, "<br>", "\r\n")), "<tab>", "\t\t\t\t\t\t\t\t"))
+            row("body") = Replace(Replace(dt.Rows(i)("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
             row("docto") = Regex.Unescape(Replace(docto & dt.Rows(i)("VDCONTECTPERSON").ToString, "<br>", "\r\n"))
             row("docname") = Regex.Unescape(Replace(dt.Rows(i)("docname").ToString, "<br>", "\r\n"))
             row("subject") = Regex.Unescape(Replace(subject & dt.Rows(i)("subject").ToString, "<br>", "\r\n"))

@@ -190,11 +190,9 @@ Partial Public Class FrmShowDocument
             ' stored text. The subject prefix is joined in before this, so it is unescaped too.
             dr("subject") = System.Text.RegularExpressions.Regex.Unescape(Replace(subject & tmpdocDT.Rows(i).Item("subject").ToString, "<br>", "\r\n"))
             dr("docname") = System.Text.RegularExpressions.Regex.Unescape(Replace(tmpdocDT.Rows(i).Item("docname").ToString, "<br>", "\r\n"))
-            ' The body is unescaped twice. First "<br>" becomes the four characters \r\n and
-            ' Regex.Unescape turns them into CR LF. Then each "<tab>" becomes eight literal \t
-            ' pairs, and the second Unescape turns them into eight tab characters. A backslash
-            ' left by the first pass is interpreted again by the second.
-            dr("body") = System.Text.RegularExpressions.Regex.Unescape(Replace(System.Text.RegularExpressions.Regex.Unescape(Replace(tmpdocDT.Rows(i).Item("body").ToString, "<br>", "\r\n")), "<tab>", "\t\t\t\t\t\t\t\t"))
+            ' "<br>" becomes CR LF and each "<tab>" eight tab characters. A backslash stored in
+            ' the body is kept as it is.
+            dr("body") = Replace(Replace(tmpdocDT.Rows(i).Item("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
 
             dr("patron") = System.Text.RegularExpressions.Regex.Unescape(Replace(tmpdocDT.Rows(i).Item("patron").ToString, "<br>", "\r\n"))
             ' "[LOCATION]" is replaced before Unescape runs, so backslashes in the location name
@@ -253,7 +251,7 @@ Partial Public Class FrmShowDocument
             dr("docid") = no & tmpdocDT.Rows(i).Item("docid").ToString
             dr("subject") = System.Text.RegularExpressions.Regex.Unescape(Replace(subject & tmpdocDT.Rows(i).Item("subject").ToString, "<br>", "\r\n"))
             dr("docname") = System.Text.RegularExpressions.Regex.Unescape(Replace(tmpdocDT.Rows(i).Item("docname").ToString, "<br>", "\r\n"))
-            dr("body") = System.Text.RegularExpressions.Regex.Unescape(Replace(System.Text.RegularExpressions.Regex.Unescape(Replace(tmpdocDT.Rows(i).Item("body").ToString, "<br>", "\r\n")), "<tab>", "\t\t\t\t\t\t\t\t"))
+            dr("body") = Replace(Replace(tmpdocDT.Rows(i).Item("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
 
             dr("PATRON") = System.Text.RegularExpressions.Regex.Unescape(Replace(Replace(tmpdocDT.Rows(i).Item("PATRON").ToString, "<br>", "\r\n"), "[OFFICER]", objClass.GetUserNameByOfficerid(BelsaVik.Member.Users.UserID)))
             dr("position") = System.Text.RegularExpressions.Regex.Unescape(Replace(Replace(tmpdocDT.Rows(i).Item("position").ToString, "<br>", "\r\n"), "[LOCATION]", objClass.GetLocationName(BelsaVik.Library.LibConfig.LocationID)))
@@ -340,7 +338,7 @@ Partial Public Class FrmShowDocument
             dr("docid") = no & tmpdocDT.Rows(i).Item("docid").ToString
             dr("subject") = System.Text.RegularExpressions.Regex.Unescape(Replace(subject & tmpdocDT.Rows(i).Item("subject").ToString, "<br>", "\r\n"))
             dr("docname") = System.Text.RegularExpressions.Regex.Unescape(Replace(tmpdocDT.Rows(i).Item("docname").ToString, "<br>", "\r\n"))
-            dr("body") = System.Text.RegularExpressions.Regex.Unescape(Replace(System.Text.RegularExpressions.Regex.Unescape(Replace(tmpdocDT.Rows(i).Item("body").ToString, "<br>", "\r\n")), "<tab>", "\t\t\t\t\t\t\t\t"))
+            dr("body") = Replace(Replace(tmpdocDT.Rows(i).Item("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
             dr("PATRON") = System.Text.RegularExpressions.Regex.Unescape(Replace(Replace(tmpdocDT.Rows(i).Item("PATRON").ToString, "<br>", "\r\n"), "[OFFICER]", objClass.GetUserNameByOfficerid(BelsaVik.Member.Users.UserID)))
             dr("position") = System.Text.RegularExpressions.Regex.Unescape(Replace(Replace(tmpdocDT.Rows(i).Item("position").ToString, "<br>", "\r\n"), "[LOCATION]", objClass.GetLocationName(BelsaVik.Library.LibConfig.LocationID)))
             dr("tel") = tmpdocDT.Rows(i).Item("tel").ToString
