@@ -65,7 +65,7 @@ Public Class FrmEDBApvTrial
                     TabPage1.Controls.Add(objEDB)
                     objEDB.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
             Case 1
                 Try

@@ -65,7 +65,7 @@ Public Class FrmEDBOrder
                     Me.TabPage2.Controls.Add(Me.objApv)
                     Me.objApv.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Case 2
                 Try
@@ -79,7 +79,7 @@ Public Class FrmEDBOrder
                     Me.TabPage3.Controls.Add(Me.objOrder)
                     Me.objOrder.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
             Case 3
@@ -94,7 +94,7 @@ Public Class FrmEDBOrder
                     Me.TabPage4.Controls.Add(Me.objOrHis)
                     Me.objOrHis.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
         End Select

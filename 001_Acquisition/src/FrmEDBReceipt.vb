@@ -45,6 +45,7 @@ Public Class FrmEDBReceipt
                     Me.TabPage1.Controls.Add(Me.objRec)
                     Me.objRec.Dock = DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
                 End Try
 

@@ -64,7 +64,7 @@ Public Class FrmEDBRenewal
                     TabPage2.Controls.Add(objRN)
                     objRN.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Case 2
                 Try
@@ -77,7 +77,7 @@ Public Class FrmEDBRenewal
                     TabPage3.Controls.Add(objRNH)
                     objRNH.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             Case 3
                 Try
@@ -90,7 +90,7 @@ Public Class FrmEDBRenewal
                     TabPage4.Controls.Add(objVD)
                     objVD.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
         End Select
     End Sub

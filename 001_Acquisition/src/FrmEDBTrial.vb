@@ -24,6 +24,7 @@ Public Class FrmEDBTrial
             Me.TabPage1.Controls.Add(Me.objtrial)
             Me.objtrial.Dock = DockStyle.Fill
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
