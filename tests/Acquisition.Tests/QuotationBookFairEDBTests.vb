@@ -464,4 +464,58 @@ Public Class QuotationBookFairEDBTests
         ' Set aside, out of the other book-fair test's lists.
         db.Execute("update lib_acqitem set processid = 99 where acqbibid = " & acqbibid)
     End Sub
+
+    <Fact>
+    Public Sub A30_OrderOfTwoDatabasesChargesTheApprovedOneAloneAndItsLetterKeepsABackslash()
+        ' One order document of two e-databases on one unit, whose balance covers either but not
+        ' both; the order letter's body names a folder with backslashes.
+        Dim balance = CDec(Scalar("select balancetemp from lib_acqunitpolicy where upid = 3"))
+        Dim last = Scalar("select nvl(max(acqtstid), 0) from lib_acqtransaction")
+        db.Execute("insert into lib_acqedborder(edborid, edbornumber, edbordocdate, edborstatus, edborapprover, officerid) values (903, 'EDB-O903', '25700105', 211, 1, 1)")
+        db.Execute("insert into lib_acqedb(edbid, edbtitle, edbvdid, edbstatus, edborid, edbprice, upid) values (903, 'ฐานข้อมูลวิจัย', 1, 211, 903, :a, 3), (904, 'ฐานข้อมูลภาพ', 1, 211, 903, 200, 3)", New SQLParam(":a", (balance - 100).ToString))
+        db.Execute("update lib_acqdocumenttemplate set ""body"" = ""body"" || ' C:\docs\order.pdf' where docabb like 'edborder-%'")
+        Try
+            Dim order = Open("edb-order")
+            Dim waiting = Page(order, "TabControl1", 1)
+            Dim pick = Sub(p As UserControl)
+                           Dim g = Field(Of DataGridView)(p, "dgvList")
+                           g.CurrentCell = g.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(DirectCast(r.DataBoundItem, DataRowView)("edborid")) = "903").Cells(0)
+                       End Sub
+            ' Both approved: more than the balance, refused.
+            pick(waiting)
+            Dim asked = Run("Yes", Sub() Click(waiting, "บันทึกผลการอนุมัติ"), New Dictionary(Of String, Action(Of Form)) From {{"FrmEDBApprove", Sub(d) Session.Raise(d, "BtnSave_Click", Nothing, EventArgs.Empty)}})
+            Assert.True(asked.Any(Function(m) m.Contains("มีงบประมาณไม่เพียงพอในการอนุมัติสั่งซื้อ")) AndAlso Scalar("select count(*) from lib_acqedb where edborid = 903 and edbstatus = 211") = "2", String.Join(" | ", asked))
+            ' The second rejected: the first alone is approved and charged, and the document stays approved.
+            pick(waiting)
+            Dim decide = New Dictionary(Of String, Action(Of Form)) From {{"FrmEDBApprove", Sub(d)
+                                                                                              Dim g = Session.Find(Of DataGridView)(d, "dgvApprove")
+                                                                                              Dim second = g.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColEDBID").Value) = "904")
+                                                                                              second.Cells("Colapprove").Value = False
+                                                                                              second.Cells("Colnotapprove").Value = True
+                                                                                              second.Cells("Colapvreason").Value = "เกินงบประมาณ"
+                                                                                              Session.Raise(d, "BtnSave_Click", Nothing, EventArgs.Empty)
+                                                                                          End Sub}}
+            asked = Run("Yes", Sub() Click(waiting, "บันทึกผลการอนุมัติ"), decide)
+            Assert.True(Scalar("select edbstatus from lib_acqedb where edbid = 903") = "212", String.Join(" | ", asked))
+            Assert.Equal("213", Scalar("select edbstatus from lib_acqedb where edbid = 904"))
+            Assert.Equal("212", Scalar("select edborstatus from lib_acqedborder where edborid = 903"))
+            Assert.Equal(100D, CDec(Scalar("select balancetemp from lib_acqunitpolicy where upid = 3")))
+            ' The order letter is shown with the folder as typed.
+            Dim approved = Page(order, "TabControl1", 2)
+            pick(approved)
+            Dim rows As DataTable = Nothing
+            asked = Run("No", Sub() Click(approved, "พิมพ์ใบสั่งซื้อ"), New Dictionary(Of String, Action(Of Form)) From {{"FrmShowDocument", Sub(d)
+                                                                                                                                         rows = CObj(Session.Find(Of Control)(d, "ReportViewer1")).LocalReport.DataSources(0).Value
+                                                                                                                                         d.DialogResult = DialogResult.OK
+                                                                                                                                     End Sub}})
+            Assert.True(rows IsNot Nothing AndAlso CStr(rows.Rows(0)("body")).EndsWith(" C:\docs\order.pdf"), String.Join(" | ", asked))
+            order.Close()
+        Finally
+            db.Execute("update lib_acqdocumenttemplate set ""body"" = replace(""body"", ' C:\docs\order.pdf', '') where docabb like 'edborder-%'")
+            db.Execute("delete from lib_acqtransaction where acqtstid > " & last)
+            db.Execute("update lib_acqunitpolicy set balancetemp = :t where upid = 3", New SQLParam(":t", balance.ToString))
+            db.Execute("delete from lib_acqedb where edbid in (903, 904)")
+            db.Execute("delete from lib_acqedborder where edborid = 903")
+        End Try
+    End Sub
 End Class

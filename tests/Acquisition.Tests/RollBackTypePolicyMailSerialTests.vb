@@ -281,6 +281,8 @@ Public Class RollBackTypePolicyMailSerialTests
         Assert.Equal("FrmShowDocument", asked(0))
         ' Every column of the renewal letter is filled (vendor, title id, frequency, pay date, footer and number were empty).
         Assert.All(rows.Columns.Cast(Of DataColumn), Sub(c) Assert.True(Convert.ToString(rows.Rows(0)(c)) <> "", c.ColumnName))
+        ' The payment fee typed (0), not the fee.
+        Assert.Equal("0.00", CStr(rows.Rows(0)("payfee")))
         Assert.Equal("905", Scalar("select processid from lib_acqitem where acqitemid = 900"))
         Assert.Equal(2, tabs.SelectedIndex)
         ' The renewed membership, on the page the letter leads to.
