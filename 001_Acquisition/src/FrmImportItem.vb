@@ -207,6 +207,7 @@ Public Class FrmImportItem
                 If Not fi.Exists Then
                     Application.DoEvents()
                     MessageBox.Show(getMessage("ไม่พบไฟล์ {0}", txtFile.Text), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    btnImport.Enabled = True
                     Exit Sub
                 End If
                 dgv.Rows.Clear()
@@ -219,6 +220,8 @@ Public Class FrmImportItem
                 ' btnImport is disabled before this call and re-enabled only in
                 ' RunWorkerCompleted, which keeps RunWorkerAsync from being started while the
                 ' worker is busy.
+                countComplete = 0
+                countError = 0
                 bgWorker.RunWorkerAsync()
             Else
 
@@ -407,7 +410,7 @@ Public Class FrmImportItem
                             book.EXAMINEFLAG = 0
                             book.PRICE = .Rows(j).Item("PRICE").ToString
                             book.NETPRICE = .Rows(j).Item("NET PRICE").ToString
-                            ' An empty price becomes "0.00", and the text test below then sets the
+                            ' An empty price becomes "0.00", and the test below then sets the
                             ' discount to "0.00" without dividing.
                             If book.PRICE = "" Then
                                 book.PRICE = "0.00"
@@ -417,10 +420,10 @@ Public Class FrmImportItem
                                 ' out to 0.
                                 book.NETPRICE = book.PRICE
                             End If
-                            If book.PRICE <> "0.00" And book.NETPRICE <> "0.00" Then
+                            If book.PRICE <> "0.00" And book.NETPRICE <> "0.00" AndAlso CDbl(book.PRICE) <> 0 Then
                                 ' Discount as a percentage of the list price. PRICE 250 and NET
                                 ' PRICE 200 give (250 - 200) / 250 * 100 = 20, stored as "20.00".
-                                ' The test is on text, so only the exact string "0.00" skips the
+                                ' A list price that reads as zero, however written, skips the
                                 ' division.
                                 book.DISCOUNT = CDbl(((CDbl(book.PRICE) - CDbl(book.NETPRICE)) / CDbl(book.PRICE)) * 100).ToString("###0.00")
                             Else
@@ -473,6 +476,8 @@ Public Class FrmImportItem
                                 Else
                                     If objResource.Insert_Book(book) Then
                                         countComplete += 1
+                                    Else
+                                        countError += 1
                                     End If
                                 End If
 
@@ -523,7 +528,7 @@ Public Class FrmImportItem
                             If book.NETPRICE = "" Then
                                 book.NETPRICE = book.PRICE
                             End If
-                            If book.PRICE <> "0.00" And book.NETPRICE <> "0.00" Then
+                            If book.PRICE <> "0.00" And book.NETPRICE <> "0.00" AndAlso CDbl(book.PRICE) <> 0 Then
                                 book.DISCOUNT = CDbl(((CDbl(book.PRICE) - CDbl(book.NETPRICE)) / CDbl(book.PRICE)) * 100).ToString("###0.00")
                             Else
                                 book.DISCOUNT = "0.00"
@@ -562,6 +567,8 @@ Public Class FrmImportItem
                                 Else
                                     If Insert_CMP(book) Then
                                         countComplete += 1
+                                    Else
+                                        countError += 1
                                     End If
                                 End If
 
@@ -606,7 +613,7 @@ Public Class FrmImportItem
                             If book.NETPRICE = "" Then
                                 book.NETPRICE = book.PRICE
                             End If
-                            If book.PRICE <> "0.00" And book.NETPRICE <> "0.00" Then
+                            If book.PRICE <> "0.00" And book.NETPRICE <> "0.00" AndAlso CDbl(book.PRICE) <> 0 Then
                                 book.DISCOUNT = CDbl(((CDbl(book.PRICE) - CDbl(book.NETPRICE)) / CDbl(book.PRICE)) * 100).ToString("###0.00")
                             Else
                                 book.DISCOUNT = "0.00"
@@ -645,6 +652,8 @@ Public Class FrmImportItem
                                 Else
                                     If Insert_Thanks(book) Then
                                         countComplete += 1
+                                    Else
+                                        countError += 1
                                     End If
                                 End If
 
@@ -658,6 +667,7 @@ Public Class FrmImportItem
         Catch ex As Exception
 
             MessageBox.Show(getMessage("รูปแบบไฟล์ไม่ถูกต้อง"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Throw
         End Try
 
     End Sub
@@ -702,9 +712,8 @@ Public Class FrmImportItem
             strSQL &= "," & _book.QUANTITY
             strSQL &= ",:pCREATEDATE"
             strSQL &= ",:pCREATETIME"
-            ' The repeat flag and note come from objSuggestion, as left by its last CheckRepeat
-            ' call, not from _book.
-            If objSuggestion._isRepeat Then
+            ' The repeat flag and note come from the check made for this row in DoWork.
+            If checkRepeat Then
                 strSQL &= ",1"
             Else
                 strSQL &= ",0"
@@ -730,9 +739,9 @@ Public Class FrmImportItem
             comm.Parameters.Add(New OracleParameter("pISBN", If(_book.ISBN, "")))
             comm.Parameters.Add(New OracleParameter("pYEAR", If(_book.YEAR, "")))
             comm.Parameters.Add(New OracleParameter("pEDITION", If(_book.EDITION, "")))
-            comm.Parameters.Add(New OracleParameter("pCREATEDATE", If(_book.CREATEDATE, "")))
+            comm.Parameters.Add(New OracleParameter("pCREATEDATE", If(_book.CREATEDATE, datetime(0))))
             comm.Parameters.Add(New OracleParameter("pCREATETIME", If(_book.CREATETIME, "")))
-            comm.Parameters.Add(New OracleParameter("pREPEATNOTE", If(objSuggestion._RepeatNote, "")))
+            comm.Parameters.Add(New OracleParameter("pREPEATNOTE", If(_book.REPEATNOTE, "")))
             comm.Parameters.Add(New OracleParameter("pLANGCODE", If(_book.LANGCODE, "")))
             comm.Parameters.Add(New OracleParameter("pUNIT", If(_book.UNIT, "")))
             comm.Parameters.Add(New OracleParameter("pREASON", If(_book.REASON, "")))
@@ -781,7 +790,7 @@ Public Class FrmImportItem
             strSQL &= "," & _book.QUANTITY
             strSQL &= ",:pCREATEDATE"
             strSQL &= ",:pCREATETIME"
-            If objSuggestion._isRepeat Then
+            If checkRepeat Then
                 strSQL &= ",1"
             Else
                 strSQL &= ",0"
@@ -805,9 +814,9 @@ Public Class FrmImportItem
             comm.Parameters.Add(New OracleParameter("pISBN", If(_book.ISBN, "")))
             comm.Parameters.Add(New OracleParameter("pYEAR", If(_book.YEAR, "")))
             comm.Parameters.Add(New OracleParameter("pEDITION", If(_book.EDITION, "")))
-            comm.Parameters.Add(New OracleParameter("pCREATEDATE", If(_book.CREATEDATE, "")))
+            comm.Parameters.Add(New OracleParameter("pCREATEDATE", If(_book.CREATEDATE, datetime(0))))
             comm.Parameters.Add(New OracleParameter("pCREATETIME", If(_book.CREATETIME, "")))
-            comm.Parameters.Add(New OracleParameter("pREPEATNOTE", If(objSuggestion._RepeatNote, "")))
+            comm.Parameters.Add(New OracleParameter("pREPEATNOTE", If(_book.REPEATNOTE, "")))
             comm.Parameters.Add(New OracleParameter("pLANGCODE", If(_book.LANGCODE, "")))
             comm.Parameters.Add(New OracleParameter("pUNIT", If(_book.UNIT, "")))
             comm.Parameters.Add(New OracleParameter("pREASON", If(_book.REASON, "")))
@@ -883,9 +892,13 @@ Public Class FrmImportItem
     End Sub
     Private Sub FrmImportItem2_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        ' Closing the form requests a stop but does not wait for the worker, and the form always
+        ' Closing the form requests a stop and waits for the worker to finish, and the form always
         ' reports OK.
         bgWorker.CancelAsync()
+        While bgWorker.IsBusy
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
         bgWorker.Dispose()
         DialogResult = Windows.Forms.DialogResult.OK
 
