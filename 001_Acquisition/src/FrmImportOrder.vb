@@ -50,9 +50,10 @@ Public Class FrmImportOrder
     Private countComplete As Integer = 0
     Private countError As Integer = 0
     Private countCancel As Integer = 0
+    Private cancelRequested As Boolean = False
     ''' <summary>
-    ''' Row 1 holds the headers, so the first remainder row written is row 2. This field is never
-    ''' reset.
+    ''' Row 1 holds the headers, so the first remainder row written is row 2. This field is reset
+    ''' each time a sheet is generated.
     ''' </summary>
     Private eRow As Integer = 1  ' for Excel Row
 
@@ -196,10 +197,9 @@ Public Class FrmImportOrder
         ' real width.
         Dim fin As String = "J" + (iEndRow + 1).ToString
         Dim Objrange As Microsoft.Office.Interop.Excel.Range = xlSheet.Range(ini + ":" + fin)
-        Dim My(0) As Object
-        ' The array holds column index 1, so rows are compared on the range's first column only
-        ' (column A).
-        My.SetValue(1, 0)
+        ' The array holds column indexes 1 to 10, so rows are compared on every column of the
+        ' range (columns A to J).
+        Dim My() As Object = {1, 2, 3, 4, 5, 6, 7, 8, 9, 10}
         Dim xlYes As Microsoft.Office.Interop.Excel.XlYesNoGuess
         ' The header argument is the enum's default value, so Excel guesses whether the first row
         ' is a header.
@@ -342,6 +342,9 @@ comp:
                     dgv.Rows(1).DefaultCellStyle.ForeColor = Color.Blue
                     dgv.CurrentRow.Selected = False
                     Application.DoEvents()
+                    countComplete = 0
+                    countError = 0
+                    cancelRequested = False
                     bgWorker.RunWorkerAsync()
                     Return True
                 End If
@@ -416,6 +419,7 @@ comp:
 
         ' Starts after the rows already counted as complete or error. Any failure on a row is
         ' swallowed in writeExcel.
+        eRow = 1
         For r As Integer = (countComplete + countError) To rowsCount - 1
             eRow += 1
             writeExcel(eRow, r)
@@ -453,8 +457,11 @@ comp:
         ' Stays disabled until RunWorkerCompleted. RunWorkerAsync throws if the worker is already
         ' busy.
         btnImport.Enabled = False
-        ImportBook()
-        btnCancel.Enabled = True
+        If ImportBook() Then
+            btnCancel.Enabled = True
+        Else
+            btnImport.Enabled = True
+        End If
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
@@ -462,9 +469,13 @@ comp:
             ' Cancel the asynchronous operation.
             bgWorker.CancelAsync()
             btnImport.Enabled = False
-            ' The remainder file is built from the counters as they stand at the click. The worker
-            ' stops only at its next per-row check.
-            Cancel()
+            ' The remainder file is built once the worker has stopped at its next per-row check,
+            ' from the counters as they stand then.
+            If bgWorker.IsBusy Then
+                cancelRequested = True
+            Else
+                Cancel()
+            End If
         End If
     End Sub
 
@@ -517,9 +528,9 @@ comp:
                                     ' 0.00.
                                     objBook.NETPRICE = objBook.PRICE
                                 End If
-                                ' Skips the division when PRICE is "0.00", which would otherwise
+                                ' Skips the division when PRICE is zero, which would otherwise
                                 ' divide by zero.
-                                If objBook.PRICE <> "0.00" And objBook.NETPRICE <> "0.00" Then
+                                If objBook.PRICE <> "0.00" And objBook.NETPRICE <> "0.00" AndAlso CDbl(objBook.PRICE) <> 0 Then
                                     ' Discount is a percentage of PRICE. For example, PRICE 200
                                     ' and NETPRICE 150 give (200 - 150) / 200 * 100 = "25.00".
                                     objBook.DISCOUNT = ((CDbl(objBook.PRICE) - CDbl(objBook.NETPRICE)) / CDbl(objBook.PRICE) * 100).ToString("###0.00")
@@ -617,6 +628,7 @@ comp:
         ' Both a user cancel and an exception inside DoWork arrive here as Cancelled.
         If e.Cancelled Then
             lblPercent.Text = "Canceled!"
+            If cancelRequested Then Cancel()
         ElseIf e.Error IsNot Nothing Then
             lblPercent.Text = "Error: " & e.Error.Message
         Else
