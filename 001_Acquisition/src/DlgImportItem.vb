@@ -22,7 +22,8 @@ Public Class DlgImportItem
     Private TypeFile As String
     Private rDT As New DataTable
     ''' <summary>
-    ''' Server date, taken once at construction; it names the abort file written by Cancel.
+    ''' Server date, taken once at construction; it names the abort file written by Cancel and
+    ''' dates the gifts and donations imported.
     ''' </summary>
     Private _CREATEDATE As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True)
     ''' <summary>
@@ -834,12 +835,11 @@ Public Class DlgImportItem
         strSQL &= ",SGYEAR,SGEDITION,SGPUBLISHER,SGQUANTITY,SGDATE,SGTIME"
         strSQL &= ",SGREPEATFLAG,SGREPEATNOTE,SGSTATUS,LANGCODE"
         strSQL &= ",SUGGESTUSERID,MATTYPEID,LOCATIONID,UNIT,PRIOID,SGREASON,VDID,SGTYPE,RECPQTY)"
-        ' The repeat flag goes in as a literal 1 or 0 taken from objSuggestion, and SGSTATUS is
-        ' always 1. The flag reflects whatever the latest CheckRepeat call left on objSuggestion,
-        ' so that call has to run for the same row before this insert.
+        ' The repeat flag goes in as a literal 1 or 0 taken from the check made for this row
+        ' (checkRepeat), and SGSTATUS is always 1.
         strSQL &= " VALUES(:p_title,:p_author,:p_isbn,:p_year,:p_edition,:p_publisher,:p_quantity,:p_date,:p_time"
         'check
-        If objSuggestion._isRepeat Then
+        If checkRepeat Then
             strSQL &= ",1"
         Else
             strSQL &= ",0"
@@ -866,11 +866,9 @@ Public Class DlgImportItem
             .Add("p_edition", DbValue(_book.EDITION))
             .Add("p_publisher", DbValue(_book.PUBLISHERID))
             .Add("p_quantity", DbValue(_book.QUANTITY))
-            .Add("p_date", DbValue(_book.CREATEDATE))
+            .Add("p_date", DbValue(If(_book.CREATEDATE, _CREATEDATE)))
             .Add("p_time", DbValue(_book.CREATETIME))
-            ' Like the repeat flag, the note is read from objSuggestion rather than from
-            ' _book.REPEATNOTE.
-            .Add("p_repeatnote", DbValue(objSuggestion._RepeatNote))
+            .Add("p_repeatnote", DbValue(_book.REPEATNOTE))
             .Add("p_langcode", DbValue(_book.LANGCODE))
             .Add("p_patron", DbValue(_book.PATRONID))
             .Add("p_mattype", DbValue(_book.MATTYPEID))

@@ -46,6 +46,7 @@ Public Class FrmImportItem
     ''' eRow starts at 1, the header row, so the first saved data row lands on sheet row 2.
     ''' </summary>
     Dim countComplete As Integer = 0, countError As Integer = 0, countCancel As Integer = 0, eRow As Integer = 1
+    Dim cancelRequested As Boolean = False
     Dim PUBLISHER As String = ""
     Dim count1, count2, count3, count4, count As Integer
     Dim _type As ImportType
@@ -222,6 +223,7 @@ Public Class FrmImportItem
                 ' worker is busy.
                 countComplete = 0
                 countError = 0
+                cancelRequested = False
                 bgWorker.RunWorkerAsync()
             Else
 
@@ -309,6 +311,7 @@ Public Class FrmImportItem
         ' Picks up after the rows already counted as inserted or failed. For example, with
         ' rowsCount 10, countComplete 3 and countError 1, it runs i = 4 to 9. eRow keeps the
         ' sheet row, and i is passed as the rDT row index.
+        eRow = 1
         For i As Integer = (countComplete + countError) To rowsCount - 1
             eRow += 1
             writeExcel(eRow, i)
@@ -358,12 +361,15 @@ Public Class FrmImportItem
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         If bgWorker.WorkerSupportsCancellation Then
-            ' Cancel() does not wait for the worker to stop. The remaining rows are chosen from
-            ' the counters as they stand at the moment of the click, and the row in progress may
-            ' still finish.
+            ' The remaining rows are chosen once the worker has stopped at its next per-row check,
+            ' from the counters as they stand then.
             bgWorker.CancelAsync()
             btnImport.Enabled = False
-            Cancel()
+            If bgWorker.IsBusy Then
+                cancelRequested = True
+            Else
+                Cancel()
+            End If
         End If
     End Sub
 #End Region
@@ -869,6 +875,7 @@ Public Class FrmImportItem
     Private Sub bgWorker_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgWorker.RunWorkerCompleted
         If e.Cancelled Then
             lblPercent.Text = "Canceled!"
+            If cancelRequested Then Cancel()
         ElseIf e.Error IsNot Nothing Then
             lblPercent.Text = "Error: " & e.Error.Message
         Else

@@ -572,9 +572,11 @@ comp:
                                 ElseIf objBook.PUBLISHERID = "" Then
                                     countError += 1
                                 Else
-                                    ' A row whose insert returns False adds to neither counter.
+                                    ' A row whose insert returns False counts as an error.
                                     If objResource.Insert_Book(objBook) = True Then
                                         countComplete += 1
+                                    Else
+                                        countError += 1
                                     End If
                                 End If
                                 ' Percent = (complete + error) * 100 / rowsCount. For example, 3
@@ -647,6 +649,10 @@ comp:
 
     Private Sub FrmImportItem2_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         bgWorker.CancelAsync()
+        While bgWorker.IsBusy
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
         bgWorker.Dispose()
         ' Every close returns Retry to the caller, whatever the import outcome.
         Me.DialogResult = Windows.Forms.DialogResult.Retry
