@@ -731,6 +731,21 @@ Public Class AcqJobTests
     End Sub
 
     <Fact>
+    Public Sub A18_VendorsAndAgenciesOpenFromTheirShortcuts()
+        ' Their menu nodes are removed for every officer; the shell's shortcut bar opens them.
+        For Each kind In {BelsaVik.VendorType.vendor, BelsaVik.VendorType.agency}
+            Dim name = kind.ToString
+            Dim form As Form = Nothing
+            Session.Answering("OK", Sub()
+                                        menu.CallShortcut("Acquisition.FrmManageVendor", New String() {name})
+                                        form = BelsaVik.PublicVar.MainForm.ActiveMdiChild
+                                    End Sub)
+            Assert.Equal(kind, DirectCast(form, Global.Acquisition.FrmManageVendor).vendorType)
+            form.Close()
+        Next
+    End Sub
+
+    <Fact>
     Public Sub A10_SuggestionSentToAcquisitionBecomesATitleWaitingForSelection()
         Dim form = Open("suggestion")
         Dim grid = Field(Of DataGridView)(form, "dgvSuggestion")
@@ -785,6 +800,27 @@ Public Class AcqJobTests
             Assert.True(asked.Contains("FrmCreateCashRequistion") AndAlso Not saveable, String.Join(" | ", asked))
         Finally
             db.Execute("update lib_acqcashpolicy set normallimit = 10000")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub A11_TitlesExportedAsATextFileKeepATitleWithACommaInOneField()
+        Dim dt As New DataTable
+        dt.Columns.Add("title/author")
+        dt.Columns.Add("isbn")
+        dt.Rows.Add("Kings, Queens / Ann Author", "9789740000011")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "export" & Guid.NewGuid.ToString("N").Substring(0, 6) & ".txt")
+        Dim export As New Global.Acquisition.FrmExportItem(dt)
+        export.Show()
+        Try
+            Session.Find(Of RadioButton)(export, "rdbText").Checked = True
+            Session.Answering("OK", Sub() Session.Raise(export, "btnOpen_Click", Nothing, EventArgs.Empty), file)
+            Session.Raise(export, "btnExport_Click", Nothing, EventArgs.Empty)
+            Session.WaitFor(Function() Not Field(Of ComponentModel.BackgroundWorker)(export, "bgWorker").IsBusy)
+            Assert.Equal({"title/author,isbn", """Kings, Queens / Ann Author"",9789740000011"}, IO.File.ReadAllLines(file, Text.Encoding.GetEncoding(874)))
+        Finally
+            export.Close()
+            IO.File.Delete(file)
         End Try
     End Sub
 End Class

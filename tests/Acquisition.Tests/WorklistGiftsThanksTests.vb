@@ -195,6 +195,8 @@ Public Class WorklistGiftsThanksTests
         IO.File.Delete(file)
         ' The imported title is a gift (type 1) waiting for its request, not a purchase request.
         Assert.True(Scalar("select count(*) from lib_acqcmpresource where sgtitle = :t and sgtype = 1", New SQLParam(":t", "Isan Folk Songs " & tag)) = "1", String.Join(" | ", asked))
+        ' Dated the day it came in.
+        Assert.Equal(BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True), Scalar("select sgdate from lib_acqcmpresource where sgtitle = :t", New SQLParam(":t", "Isan Folk Songs " & tag)))
         form.Close()
     End Sub
     <Fact>
