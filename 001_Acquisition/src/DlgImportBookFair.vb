@@ -318,9 +318,9 @@ Public Class DlgImportBookFair
         Dim BFID As String = ""
         Dim strSQL As String = ""
         Dim checkDuplicate As Boolean = False
-        Dim _addDate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1")
+        Dim _addDate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1")
         Dim _addDate2 As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd")
-        Dim Time() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" ")
+        Dim Time() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" ")
         Dim prioid As String = GetPrioID()
         Dim objConn As New OracleConnection
         Dim db As New BelsaVik.Database.DbExecute

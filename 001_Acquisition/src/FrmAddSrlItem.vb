@@ -187,9 +187,9 @@ Public Class FrmAddSrlItem
 
         acqbibid = Me.objSuggest._ACQBIBID 'Acqbibid
         Dim resiupdateflag As Boolean = False
-        Dim statusdate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False)
+        Dim statusdate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
         Dim actualdate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd", False)
-        Dim dttmp() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" ")
+        Dim dttmp() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" ")
         Dim dbExe = New DbExecute
         Dim msgtxt As String = ""
         Dim sConn As New Oracle.ManagedDataAccess.Client.OracleConnection
@@ -406,9 +406,9 @@ Public Class FrmAddSrlItem
         newbibflag = 1   'ถ้า 0 คือไม่ใช่ New Book
 
         Dim resiupdateflag As Boolean = False
-        Dim statusdate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False)
+        Dim statusdate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
         Dim actualdate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd", False)
-        Dim dttmp() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" ")
+        Dim dttmp() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" ")
         Dim dbExe = New DbExecute
         Dim sConn As New Oracle.ManagedDataAccess.Client.OracleConnection
         If dbExe.OpenConn(sConn) Then

@@ -17,11 +17,11 @@ Partial Public Class FrmSuggestion
         Dim retvalue As Integer = -1
         Dim showmessage As Boolean = False
 
-        Dim DateTimeStampItem As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False)
+        Dim DateTimeStampItem As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
         Dim DateRegister As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd", False)
         ' Element 0 is the date part and element 1 the time part, split on the space in the
         ' format.
-        Dim Date_Time() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(CType(" ", Char))
+        Dim Date_Time() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(CType(" ", Char))
 
         Dim BibID As String = ""
         Dim AcqBibID As String = ""

@@ -19,9 +19,9 @@ Partial Public Class Resource
 
 
         'Lấy thông tin thời gian
-        Dim ItemModifyTime As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1")
+        Dim ItemModifyTime As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1")
         Dim ItemModifyDate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd")
-        Dim ServerDateTime() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" ")
+        Dim ServerDateTime() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" ")
 
         Dim cmd As New DbExecute
         Dim conn As New Oracle.ManagedDataAccess.Client.OracleConnection

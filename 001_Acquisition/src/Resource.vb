@@ -45,9 +45,9 @@ Partial Public Class Resource
         ' year stamp and creation date and time.
         Dim _chkdate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
         Dim _USEYEAR As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd", False)
-        ' The "yyyyMMdd hhmmss" format holds one space, so Split gives two parts: (0) the date and
+        ' The "yyyyMMdd hh24miss" format holds one space, so Split gives two parts: (0) the date and
         ' (1) the time.
-        Dim _crtime As String() = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" ")
+        Dim _crtime As String() = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" ")
         Dim db As New BelsaVik.Database.DbExecute
         Dim dbconn As New OracleConnection
         Dim dbcomd As OracleCommand
@@ -218,7 +218,7 @@ Partial Public Class Resource
         Dim _flagIsIDX As Boolean = False
         Dim _chkdate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
         Dim _USEYEAR As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd", False)
-        Dim _crtime As String() = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" ")
+        Dim _crtime As String() = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" ")
         Dim db As New BelsaVik.Database.DbExecute
         Dim dbconn As New OracleConnection
         Dim dbcomd As OracleCommand

@@ -175,9 +175,9 @@ Partial Public Class UcNoReceiptOrder
         Dim ExamC As String = ""
         Dim receiveDate As String
         Dim statusItem As Boolean = False
-        Dim xDate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False)
+        Dim xDate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
         Dim strNumDate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd", False)
-        Dim arrDate() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" ")
+        Dim arrDate() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" ")
         Dim filename As String = ""
         Dim langcode As String = "tha"
 

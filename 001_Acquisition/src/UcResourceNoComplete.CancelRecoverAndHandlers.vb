@@ -358,9 +358,9 @@ Partial Public Class UcResourceNoComplete
         Dim ServerTime As String = objClass.GetServerTime()
         Dim AcqItemIDNew As String = ""
         Dim IndexNameRE As Boolean = False
-        Dim ServerLongDate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False)
+        Dim ServerLongDate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
         Dim ServerDate2 As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd", False)
-        Dim ServerTimeArr() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" "c)
+        Dim ServerTimeArr() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" "c)
 
         Dim bibid As String = ""
         Dim acqbibid As String = ""
@@ -486,7 +486,7 @@ Partial Public Class UcResourceNoComplete
                         LANGCODE = dt0.Rows(0).Item("LANGCODE").ToString
                         Dim itembarcode As String = ""
                         Dim itemid As String = ""
-                        ' ServerTimeArr comes from the "yyyyMMdd hhmmss" split on the space, so
+                        ' ServerTimeArr comes from the "yyyyMMdd hh24miss" split on the space, so
                         ' element 0 is the date part and element 1 the time part.
                         If objItem.addItem(AcqItemIDNew, bibid, itembarcode, itemid, Comm, IndexNameRE, ServerLongDate, ServerDate2, ServerTimeArr(0), ServerTimeArr(1), LANGCODE, "") Then
 

@@ -31,7 +31,7 @@ Partial Public Class UcThanksResource
 
         Dim sysdateFULL As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
         Dim sysdateYY As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd", False)
-        Dim sysdate() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" "c)
+        Dim sysdate() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" "c)
         Me.Cursor = Cursors.WaitCursor
         Dim chkupdate As Boolean = False
         Dim db As New BelsaVik.Database.DbExecute
@@ -169,7 +169,7 @@ Partial Public Class UcThanksResource
         Dim hasItemid As Boolean = False
         Dim sysdateFULL As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
         Dim sysdateYY As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd", False)
-        Dim sysdate() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" "c)
+        Dim sysdate() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" "c)
 
         Dim newbibid As String = ""
         Dim newacqbibid As String = ""
