@@ -51,7 +51,7 @@ Partial Public Class Resource
 
             If LocalSettings.Default.SysCulture.ToString = "en" Then
                 strSQL = "select * from (select bib.acqbibid,"
-                strSQL &= " count(i.acqitemid) as quantity,"
+                strSQL &= " count(distinct i.acqitemid) as quantity,"
                 strSQL &= " i.locationid,i.processid,"
                 strSQL &= " bib.title"
                 strSQL &= " ||' / '"
@@ -104,16 +104,16 @@ Partial Public Class Resource
                 strSQL &= " lib_acqbib bib,"
                 strSQL &= " lib_acqvendor v,"
                 strSQL &= " lib_acqprocessstatus p"
-                ' The history table is joined only when both dates are given. A single date on its
-                ' own is ignored.
-                If dateFrom <> "" And dateTo <> "" Then
+                ' The history table is joined when both dates are given or a cycle is set. A single
+                ' date on its own is ignored.
+                If (dateFrom <> "" And dateTo <> "") Or cycle <> "9999" Then
                     strSQL &= " ,lib_acqcreatehistory h"
                 End If
                 strSQL &= ",lib_acqprio pr"
                 strSQL &= "  where(bib.publisherid = v.vdid)"
                 strSQL &= " and i.processid       = p.pcsid"
 
-                If dateFrom <> "" And dateTo <> "" Then
+                If (dateFrom <> "" And dateTo <> "") Or cycle <> "9999" Then
                     strSQL &= " and h.acqitemid=i.acqitemid"
                 End If
 
@@ -245,7 +245,7 @@ Partial Public Class Resource
                 ' The Thai branch mirrors the English one. Any change to filters, joins or
                 ' grouping must be made in both.
                 strSQL = "select * from (select bib.acqbibid,"
-                strSQL &= " count(i.acqitemid) as quantity,"
+                strSQL &= " count(distinct i.acqitemid) as quantity,"
                 strSQL &= " i.locationid,i.processid,"
                 strSQL &= " bib.title"
                 strSQL &= " ||' / '"
@@ -288,14 +288,14 @@ Partial Public Class Resource
                 strSQL &= " lib_acqbib bib,"
                 strSQL &= " lib_acqvendor v,"
                 strSQL &= " lib_acqprocessstatus p"
-                If dateFrom <> "" And dateTo <> "" Then
+                If (dateFrom <> "" And dateTo <> "") Or cycle <> "9999" Then
                     strSQL &= " ,lib_acqcreatehistory h"
                 End If
                 strSQL &= ",lib_acqprio pr"
                 strSQL &= "  where(bib.publisherid = v.vdid)"
                 strSQL &= " and i.processid       = p.pcsid"
 
-                If dateFrom <> "" And dateTo <> "" Then
+                If (dateFrom <> "" And dateTo <> "") Or cycle <> "9999" Then
                     strSQL &= " and h.acqitemid=i.acqitemid"
                 End If
 
