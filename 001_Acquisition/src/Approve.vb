@@ -788,7 +788,7 @@ Public Class Approve
         strSQL &= " left join  "
         ' The latest date and the latest time are taken separately, so they may come from
         ' different history rows.
-        strSQL &= " (select i.acqbibid,max(h.createdate) as createdate,max(h.createtime) as createtime from lib_acqcreatehistory h,lib_acqitem i"
+        strSQL &= " (select i.acqbibid,max(h.createdate) as createdate,substr(max(h.createdate || h.createtime), 9) as createtime from lib_acqcreatehistory h,lib_acqitem i"
         strSQL &= " where  i.acqitemid=h.acqitemid"
         strSQL &= " and h.CRTYPEID in (1,2) group by i.acqbibid"
         strSQL &= " order by i.acqbibid)b  On a.acqbibid=b.acqbibid order by "
@@ -858,7 +858,7 @@ Public Class Approve
         strSQL &= " uc.budgetid,bib.repeatflag,bib.repeatnote,i.price,i.netprice,i.discount,pr.prioname,pr.weight,t.acqtypedesc"
         strSQL &= " order by bib.title ||' / '|| bib.author )a"
         strSQL &= " left join  "
-        strSQL &= " (select i.acqbibid,max(h.createdate) as createdate,max(h.createtime) as createtime from lib_acqcreatehistory h,lib_acqitem i"
+        strSQL &= " (select i.acqbibid,max(h.createdate) as createdate,substr(max(h.createdate || h.createtime), 9) as createtime from lib_acqcreatehistory h,lib_acqitem i"
         strSQL &= " where  i.acqitemid=h.acqitemid"
         strSQL &= " and h.CRTYPEID in (1,2) group by i.acqbibid"
         strSQL &= " order by i.acqbibid)b  On a.acqbibid=b.acqbibid order by "

@@ -183,7 +183,7 @@ Public Class PO
                     ' createdate and createtime. Only history types 1 and 2 are counted. The outer
                     ' order by decides the final order, not the one inside the subquery.
                     strSQL += " left join  "
-                    strSQL += " (select i.acqbibid,max(h.createdate) as createdate,max(h.createtime) as createtime from lib_acqcreatehistory h,lib_acqitem i"
+                    strSQL += " (select i.acqbibid,max(h.createdate) as createdate,substr(max(h.createdate || h.createtime), 9) as createtime from lib_acqcreatehistory h,lib_acqitem i"
                     strSQL += " where  i.acqitemid=h.acqitemid"
                     strSQL += " and h.CRTYPEID in (1,2) group by i.acqbibid"
                     strSQL += " order by i.acqbibid)b  On a.acqbibid=b.acqbibid order by "
@@ -238,7 +238,7 @@ Public Class PO
                     strSQL += " || bib.author) a"
 
                     strSQL += " left join  "
-                    strSQL += " (select i.acqbibid,max(h.createdate) as createdate,max(h.createtime) as createtime from lib_acqcreatehistory h,lib_acqitem i"
+                    strSQL += " (select i.acqbibid,max(h.createdate) as createdate,substr(max(h.createdate || h.createtime), 9) as createtime from lib_acqcreatehistory h,lib_acqitem i"
                     strSQL += " where  i.acqitemid=h.acqitemid"
                     strSQL += " and h.CRTYPEID in (1,2) group by i.acqbibid"
                     strSQL += " order by i.acqbibid)b  On a.acqbibid=b.acqbibid order by "
@@ -421,7 +421,7 @@ Public Class PO
             strSQL += " ,v.vdprovince,v.vdaddrth,v.vdpostcode,v.vdfax,v.vdtel,v.vdcontectperson,v.vdid"
             strSQL += "  order by  itemtitle ) a"
             strSQL += " left join  "
-            strSQL += " (select i.acqbibid,max(h.createdate) as createdate,max(h.createtime) as createtime from lib_acqcreatehistory h,lib_acqitem i"
+            strSQL += " (select i.acqbibid,max(h.createdate) as createdate,substr(max(h.createdate || h.createtime), 9) as createtime from lib_acqcreatehistory h,lib_acqitem i"
             strSQL += " where  i.acqitemid=h.acqitemid"
             strSQL += " and h.CRTYPEID in (1,2) group by i.acqbibid"
             strSQL += " order by i.acqbibid) b  On a.acqbibid=b.acqbibid order by "
@@ -537,7 +537,7 @@ Public Class PO
                 strSQL += " order by itemtitle) a"
 
                 strSQL += " left join  "
-                strSQL += " (select i.acqbibid,max(h.createdate) as createdate,max(h.createtime) as createtime from lib_acqcreatehistory h,lib_acqitem i"
+                strSQL += " (select i.acqbibid,max(h.createdate) as createdate,substr(max(h.createdate || h.createtime), 9) as createtime from lib_acqcreatehistory h,lib_acqitem i"
                 strSQL += " where  i.acqitemid=h.acqitemid"
                 strSQL += " and h.CRTYPEID in (1,2) group by i.acqbibid"
                 strSQL += " order by i.acqbibid) b  On a.acqbibid=b.acqbibid order by "
@@ -589,7 +589,7 @@ Public Class PO
                 strSQL += " order by itemtitle) a"
 
                 strSQL += " left join  "
-                strSQL += " (select i.acqbibid,max(h.createdate) as createdate,max(h.createtime) as createtime from lib_acqcreatehistory h,lib_acqitem i"
+                strSQL += " (select i.acqbibid,max(h.createdate) as createdate,substr(max(h.createdate || h.createtime), 9) as createtime from lib_acqcreatehistory h,lib_acqitem i"
                 strSQL += " where  i.acqitemid=h.acqitemid"
                 strSQL += " and h.CRTYPEID in (1,2) group by i.acqbibid"
                 strSQL += " order by i.acqbibid) b  On a.acqbibid=b.acqbibid order by "

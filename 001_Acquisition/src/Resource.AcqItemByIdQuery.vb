@@ -96,7 +96,7 @@ Partial Public Class Resource
                 strSQL &= ",nvl(pr.prionameeng,pr.prioname),bib.langcode,bib.reason,bib.prioid,i.patronid  ,pr.weight "
                 strSQL &= "   order by pr.weight ,  bib.title )a"
                 strSQL &= " left join  "
-                strSQL &= " (select i.acqbibid,max(h.createdate) as createdate,max(h.createtime) as createtime from lib_acqcreatehistory h,lib_acqitem i"
+                strSQL &= " (select i.acqbibid,max(h.createdate) as createdate,substr(max(h.createdate || h.createtime), 9) as createtime from lib_acqcreatehistory h,lib_acqitem i"
                 strSQL &= " where i.acqitemid=h.acqitemid"
                 If acqitemid <> "" Then
                     strSQL &= " and i.acqitemid in (" & acqitemid & ")"
@@ -183,7 +183,7 @@ Partial Public Class Resource
                 strSQL &= ",pr.prioname,bib.langcode,bib.reason,bib.prioid,i.patronid  ,pr.weight "
                 strSQL &= "   order by pr.weight ,  bib.title )a"
                 strSQL &= " left join  "
-                strSQL &= " (select i.acqbibid,max(h.createdate) as createdate,max(h.createtime) as createtime from lib_acqcreatehistory h,lib_acqitem i"
+                strSQL &= " (select i.acqbibid,max(h.createdate) as createdate,substr(max(h.createdate || h.createtime), 9) as createtime from lib_acqcreatehistory h,lib_acqitem i"
                 strSQL &= " where i.acqitemid=h.acqitemid"
                 If acqitemid <> "" Then
                     strSQL &= " and i.acqitemid in (" & acqitemid & ")"

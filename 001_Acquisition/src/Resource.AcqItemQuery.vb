@@ -220,7 +220,7 @@ Partial Public Class Resource
                 ' A left join, so titles with no history of type 1 or 2 are still listed with null
                 ' createdate and createtime. In an ascending Oracle sort those nulls come last.
                 strSQL &= " left join  "
-                strSQL &= " (select i.acqbibid,max(h.createdate) as createdate,max(h.createtime) as createtime from lib_acqcreatehistory h,lib_acqitem i"
+                strSQL &= " (select i.acqbibid,max(h.createdate) as createdate,substr(max(h.createdate || h.createtime), 9) as createtime from lib_acqcreatehistory h,lib_acqitem i"
                 strSQL &= " where  i.acqitemid=h.acqitemid"
                 If acqitemid <> "" Then
                     strSQL &= " and i.acqitemid  In (" & acqitemid & ")"
@@ -384,7 +384,7 @@ Partial Public Class Resource
                 strSQL &= ",i.bookshop, i.note"
                 strSQL &= "   order by pr.weight ,  bib.title )a"
                 strSQL &= " left join  "
-                strSQL &= " (select i.acqbibid,max(h.createdate) as createdate,max(h.createtime) as createtime from lib_acqcreatehistory h,lib_acqitem i"
+                strSQL &= " (select i.acqbibid,max(h.createdate) as createdate,substr(max(h.createdate || h.createtime), 9) as createtime from lib_acqcreatehistory h,lib_acqitem i"
                 strSQL &= " where  i.acqitemid=h.acqitemid"
                 If acqitemid <> "" Then
                     strSQL &= " and i.acqitemid  In (" & acqitemid & ")"
