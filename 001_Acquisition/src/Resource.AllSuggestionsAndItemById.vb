@@ -256,6 +256,8 @@ Partial Public Class Resource
             End With
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, "45", 1) + vbCrLf + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Finally
+            db.CloseConn()
         End Try
         Return Nothing
     End Function

@@ -273,6 +273,8 @@ Partial Public Class Resource
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 42, 1) & ControlChars.NewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return False
+        Finally
+            db.CloseConn()
         End Try
         Return True
 
