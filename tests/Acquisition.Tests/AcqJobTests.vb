@@ -823,4 +823,49 @@ Public Class AcqJobTests
             IO.File.Delete(file)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub A11_TitleAddedOnTheSelectionCataloguedAtTheServersTimeAndListedByItsSuggestionCycle()
+        ' A suggestion cycle over the years of these tests, by which the selection is searched.
+        db.Execute("insert into lib_acqsuggestioncycle(cycid, cycdesc, startdate, enddate) values (901, 'รอบทดสอบ', '25000101', '26991231')")
+        Try
+            Dim selection = Open("selectacq")
+            Dim handlers = New Dictionary(Of String, Action(Of Form)) From {{"DlgSelectBudget2", Sub(d)
+                                                                                                Dim g = Session.Find(Of DataGridView)(d, "tgvBudget")
+                                                                                                g.CurrentCell = g.Rows(0).Cells(0)
+                                                                                                Session.Raise(d, "btnOK_Click", Nothing, EventArgs.Empty)
+                                                                                            End Sub},
+                                                                        {"DlgAddSuggestion", Sub(d)
+                                                                                                 Session.Find(Of TextBox)(d, "txtBookTitle").Text = "นิทานก่อนนอน"
+                                                                                                 Session.Find(Of TextBox)(d, "txtAuthor").Text = "มาลัย ชูพินิจ"
+                                                                                                 Session.Find(Of TextBox)(d, "txtISBN").Text = "9786160000319"
+                                                                                                 Session.Find(Of TextBox)(d, "txtYear").Text = "2567"
+                                                                                                 Session.Find(Of TextBox)(d, "txtPrice").Text = "150.00"
+                                                                                                 Session.Find(Of TextBox)(d, "txtNetprice").Text = "150.00"
+                                                                                                 Session.Find(Of TextBox)(d, "txtQuantity").Text = "1"
+                                                                                                 Session.Find(Of TextBox)(d, "txtReason").Text = "ใช้ประกอบการสอน"
+                                                                                                 Session.Raise(d, "btnSelectBudget_Click", Nothing, EventArgs.Empty)
+                                                                                                 Session.Raise(d, "btnSave_Click", Nothing, EventArgs.Empty)
+                                                                                             End Sub}}
+            Dim before = Scalar("select to_char(sysdate, 'hh24miss') from dual")
+            Dim asked = Run("Yes", Sub() Session.Raise(selection, "tsbNew_Click", Nothing, EventArgs.Empty), handlers)
+            Dim after = Scalar("select to_char(sysdate, 'hh24miss') from dual")
+            selection.Close()
+            Dim acqbibid = Scalar("select max(b.acqbibid) from lib_acqbib b join lib_acqitem i on i.acqbibid = b.acqbibid where b.title = 'นิทานก่อนนอน' and i.processid = 2")
+            Assert.True(acqbibid <> "", String.Join(" | ", asked))
+            ' The new catalogue record's history holds the time of the save, in 24-hour hours and minutes.
+            Dim stamped = Scalar("select h.timeact from lib_bibhistory h join lib_acqbib b on b.bibid = h.bibid where b.acqbibid = " & acqbibid)
+            Assert.True(String.CompareOrdinal(before, stamped) <= 0 AndAlso String.CompareOrdinal(stamped, after) <= 0, before & " " & stamped & " " & after)
+            ' The selection, opened again, searched by the cycle alone lists the title.
+            selection = Open("selectacq")
+            Global.Acquisition.ComboValue.SelectValue(Session.Find(Of ComboBox)(selection, "cmbCycle"), 901)
+            Assert.Empty(Run("OK", Sub() Session.Raise(selection, "btnSearch_Click", Nothing, EventArgs.Empty)))
+            Assert.Contains(Session.Find(Of DataGridView)(selection, "dgvSuggestion").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ColACQBIBID").Value) = acqbibid)
+            selection.Close()
+            ' Set aside, out of the other tests' lists.
+            db.Execute("update lib_acqitem set processid = 99 where acqbibid = " & acqbibid)
+        Finally
+            db.Execute("delete from lib_acqsuggestioncycle where cycid = 901")
+        End Try
+    End Sub
 End Class
