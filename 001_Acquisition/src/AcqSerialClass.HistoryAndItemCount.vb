@@ -126,7 +126,7 @@ Partial Public Class AcqSerialClass
                     End Select
                 End If
                 If cycle <> "9999" Then
-                    strSQL &= " and h.createdate between (select startdate from lib_acqsuggestioncycle where cycid =" & cycle & ") and (select enddate from lib_acqsuggestioncycle where cycid = " & cycle & ")"
+                    strSQL &= " and i.acqitemid in (select h.acqitemid from lib_acqcreatehistory h where h.createdate between (select startdate from lib_acqsuggestioncycle where cycid =" & cycle & ") and (select enddate from lib_acqsuggestioncycle where cycid = " & cycle & "))"
                 End If
                 strSQL &= " and bib.mattypeid=" & CStr(MattypeID)
                 strSQL &= " and f.freqid=r.freqid and r.acqbibid=bib.acqbibid"
@@ -221,7 +221,7 @@ Partial Public Class AcqSerialClass
                     End Select
                 End If
                 If cycle <> "9999" Then
-                    strSQL &= " and h.createdate between (select startdate from lib_acqsuggestioncycle where cycid =" & cycle & ") and (select enddate from lib_acqsuggestioncycle where cycid = " & cycle & ")"
+                    strSQL &= " and i.acqitemid in (select h.acqitemid from lib_acqcreatehistory h where h.createdate between (select startdate from lib_acqsuggestioncycle where cycid =" & cycle & ") and (select enddate from lib_acqsuggestioncycle where cycid = " & cycle & "))"
                 End If
                 strSQL &= " and bib.mattypeid=" & CStr(MattypeID)
                 strSQL &= " and f.freqid=r.freqid and r.acqbibid=bib.acqbibid"
