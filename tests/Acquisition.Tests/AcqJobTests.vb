@@ -101,6 +101,8 @@ Public Class AcqJobTests
     ''' <summary>Sends suggestion sgid to acquisition as A10 does; returns its title's acqbibid.</summary>
     Private Function SendSuggestion(sgid As String) As String
         Dim form = Open("suggestion")
+        ' 50 suggestions a page, so sgid is on the first however many the tests added.
+        Field(Of ToolStripComboBox)(form, "cmbListNum").SelectedIndex = 2
         Tick(Field(Of DataGridView)(form, "dgvSuggestion"), "ColSGID", sgid)
         Session.Answering("Yes", Sub() Session.Raise(form, "BtnACQ_Click", Nothing, EventArgs.Empty))
         form.Close()
@@ -867,5 +869,46 @@ Public Class AcqJobTests
         Finally
             db.Execute("delete from lib_acqsuggestioncycle where cycid = 901")
         End Try
+    End Sub
+
+    ''' <summary>Adds a confirmed suggestion of one copy, as a patron sends it from the web.</summary>
+    Private Sub Suggest(sgid As String, title As String, author As String, isbn As String, year As String, edition As String, mattypeid As String, mediatype As String)
+        db.Execute("insert into lib_acqsuggestion (sgid, sgtitle, sgauthor, sgisbn, sgpublisher, sgyear, sgedition, sgquantity, sgprice, sgnetprice, sgreason, sgdate, sgtime, sgstatus, confirmflag, sgrepeatflag, suggestuserid, locationid, mattypeid, mediatype, langcode, prioid, upid, unit) values (:id, :title, :author, :isbn, 2, :year, :edition, 1, 500, 500, 'Reference', '25691208', '100000', 1, 1, 0, 2001, 1, :mattype, :mediatype, 'eng', 3, 1, 'copy')",
+                   New SQLParam(":id", sgid), New SQLParam(":title", title), New SQLParam(":author", author), New SQLParam(":isbn", isbn), New SQLParam(":year", year), New SQLParam(":edition", edition), New SQLParam(":mattype", mattypeid), New SQLParam(":mediatype", mediatype))
+    End Sub
+
+    <Fact>
+    Public Sub A10_NewEditionSuggestedWithoutAnIsbnBecomesATitleOfItsOwn()
+        Suggest("63", "Digital Libraries Handbook", "Anna Reed", "", "2565", "1", "1", "0")
+        Suggest("64", "Digital Libraries Handbook", "Anna Reed", "", "2569", "2", "1", "0")
+        Dim first = SendSuggestion("63")
+        Dim second = SendSuggestion("64")
+        Assert.NotEqual(first, second)
+        Assert.Equal("2", Scalar("select edition from lib_acqbib where acqbibid = :b", New SQLParam(":b", second)))
+    End Sub
+
+    <Fact>
+    Public Sub A10_MapSuggestedWithNoMediaTypeBecomesATitleWaitingForSelection()
+        Suggest("65", "Bangkok Street Map", "Map House", "", "2568", "1", "4", "")
+        SendSuggestion("65")
+        Assert.Equal("2", Scalar("select sgstatus from lib_acqsuggestion where sgid = 65"))
+        Assert.Equal("2", Scalar("select processid from lib_acqitem where origin = 'SG' and originid = '65'"))
+    End Sub
+
+    <Fact>
+    Public Sub A11_TitleEditedWithItsPricesTypedAsZeroIsSaved()
+        Suggest("66", "Open Library Guide", "Lena Ford", "9780306406157", "2568", "1", "1", "0")
+        Dim acqbibid = SendSuggestion("66")
+        Dim form = Open("selectacq")
+        Choose(Field(Of DataGridView)(form, "dgvSuggestion"), "ColACQBIBID", acqbibid)
+        Session.Raise(form, "tsbEditDetail_Click", Nothing, EventArgs.Empty)
+        ' A free copy: both prices typed as a plain 0.
+        Dim book = Field(Of Panel)(form, "pnlDetail").Controls.OfType(Of UserControl).Single
+        Field(Of TextBox)(book, "txtPrice").Text = "0"
+        Field(Of TextBox)(book, "txtNetprice").Text = "0"
+        Dim asked = Session.Answering("OK", Sub() Session.Raise(form, "tabSave_Click", Nothing, EventArgs.Empty))
+        form.Close()
+        Assert.Equal({"บันทึกข้อมูลเรียบร้อยแล้ว"}, asked)
+        Assert.Equal("0", Scalar("select discount from lib_acqitem where acqbibid = :b", New SQLParam(":b", acqbibid)))
     End Sub
 End Class
