@@ -307,7 +307,7 @@ Partial Public Class FrmSelectAcq
                 Me.Cursor = Cursors.WaitCursor
                 ' Pages are zero-based in Load_ACQITEM, so typing 3 and pressing Enter loads index
                 ' 2.
-                Load_ACQITEM(CInt(txtPage.Text) - 1)
+                Load_ACQITEM(Math.Max(CInt(txtPage.Text) - 1, 0))
                 Me.Cursor = Cursors.Default
         End Select
     End Sub

@@ -269,10 +269,11 @@ Partial Public Class UcManageMember
     Private Sub txtPage_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPage.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
+                If txtPage.Text = "" Then Exit Sub
                 Me.Cursor = Cursors.WaitCursor
                 ' The page box is 1-based and Load_ACQITEM is 0-based, so typing 3 loads page
                 ' index 2.
-                Load_ACQITEM(CInt(txtPage.Text) - 1)
+                Load_ACQITEM(Math.Max(CInt(txtPage.Text) - 1, 0))
                 Me.Cursor = Cursors.Default
         End Select
     End Sub

@@ -438,8 +438,9 @@ Public Class UcOrderBookFair
     Private Sub txtPage_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPage.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
+                If txtPage.Text = "" Then Exit Sub
                 Cursor = Cursors.WaitCursor
-                Load_PODOC(CInt(txtPage.Text) - 1)
+                Load_PODOC(Math.Max(CInt(txtPage.Text) - 1, 0))
                 Cursor = Cursors.Default
         End Select
     End Sub

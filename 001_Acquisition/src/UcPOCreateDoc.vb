@@ -584,7 +584,7 @@ Public Class UcPOCreateDoc
             Case Keys.Enter
                 If txtPage.Text = "" Then Exit Select
                 Me.Cursor = Cursors.WaitCursor
-                Load_PODOC(CInt(txtPage.Text) - 1)
+                Load_PODOC(Math.Max(CInt(txtPage.Text) - 1, 0))
                 Me.Cursor = Cursors.Default
         End Select
     End Sub

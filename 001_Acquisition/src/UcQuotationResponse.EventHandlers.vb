@@ -431,7 +431,7 @@ Partial Public Class UcQuotationResponse
     End Sub
 
     Private Sub txtPage_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtPage.KeyDown
-        If e.KeyCode = Keys.Enter AndAlso IsNumeric(txtPage.Text) Then Load_Doc(CInt(txtPage.Text) - 1)
+        If e.KeyCode = Keys.Enter AndAlso IsNumeric(txtPage.Text) Then Load_Doc(Math.Max(CInt(txtPage.Text) - 1, 0))
     End Sub
 
     Private Sub txtPage_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtPage.KeyPress

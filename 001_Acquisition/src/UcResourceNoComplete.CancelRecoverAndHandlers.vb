@@ -631,10 +631,11 @@ Partial Public Class UcResourceNoComplete
     Private Sub txtPage_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPage.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
+                If txtPage.Text = "" Then Exit Sub
                 Me.Cursor = Cursors.WaitCursor
                 ' The page box is one-based for the user, and Load_ACQITEM takes a zero-based
-                ' page. An empty box makes CInt throw.
-                Load_ACQITEM(CInt(txtPage.Text) - 1)
+                ' page.
+                Load_ACQITEM(Math.Max(CInt(txtPage.Text) - 1, 0))
                 Me.Cursor = Cursors.Default
         End Select
     End Sub

@@ -355,10 +355,11 @@ Partial Public Class UcThanksResource
     Private Sub txtPage_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPage.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
+                If txtPage.Text = "" Then Exit Sub
                 Me.Cursor = Cursors.WaitCursor
                 ' The page box is 1-based and Load_ComplimentItem takes a 0-based index, so typing
                 ' 3 loads index 2.
-                Load_ComplimentItem(CInt(txtPage.Text) - 1)
+                Load_ComplimentItem(Math.Max(CInt(txtPage.Text) - 1, 0))
                 Me.Cursor = Cursors.Default
 
 
