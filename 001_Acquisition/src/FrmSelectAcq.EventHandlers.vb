@@ -668,7 +668,7 @@ Partial Public Class FrmSelectAcq
     End Sub
 
     Private Sub btnSelectBudget_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSelectBudget.Click
-        Dim dlg As New DlgSelectBudget2(objPolicy.QueryCurBudgetYear, False)
+        Using dlg As New DlgSelectBudget2(objPolicy.QueryCurBudgetYear, False)
         If dlg.ShowDialog() = DialogResult.OK Then
             BudgetID = dlg._UPID
             txtBName.Text = dlg._NameTH & " " & dlg._Year
@@ -677,6 +677,7 @@ Partial Public Class FrmSelectAcq
             txtBBalance.Text = CDbl(dlg._Balance).ToString("#,##0.00")
             txtBBalanceTemp.Text = CDbl(dlg._BalanceTemp).ToString("#,##0.00")
         End If
+        End Using
     End Sub
 
     ''' <summary>
