@@ -75,7 +75,7 @@ Partial Public Class Resource
 
             strSQL &= "  where(bib.publisherid = v.vdid)"
             strSQL &= " and i.processid       = p.pcsid"
-            strSQL &= " and i.patronid      = u.userid and u.memberid=pt.memberid"
+            strSQL &= " and i.patronid      = pt.memberid and u.memberid=pt.memberid"
             strSQL &= " and i.acqbibid        = bib.acqbibid"
 
             If status <> "99999" Then strSQL &= " and i.processid       = " & status

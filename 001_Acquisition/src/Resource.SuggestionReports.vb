@@ -199,7 +199,7 @@ Partial Public Class Resource
             strSQL &= " and i.acqbibid  =b.acqbibid"
             strSQL &= " and b.publisherid=v.vdid"
             strSQL &= " and di.processid=p.pcsid"
-            strSQL &= " and b.patronid=u.userid and u.memberid=pt.memberid"
+            strSQL &= " and b.patronid=pt.memberid and u.memberid=pt.memberid"
             strSQL &= " and d.docid=" & docid
             strSQL &= " and dt.doctype=" & type
             strSQL &= " and dt.docabb='" & Replace(docname, "'", "''") & "'"
@@ -276,7 +276,7 @@ Partial Public Class Resource
             strSQL &= " and b.bibid    =isbn.bibid"
             strSQL &= " and i.bibid    =bib.bibid"
             strSQL &= " and i.barcode is not null"
-            strSQL &= " and b.patronid =u.userid and u.memberid=pt.memberid"
+            strSQL &= " and b.patronid =pt.memberid and u.memberid=pt.memberid"
             strSQL &= " and ai.itemid=i.itemid"
             strSQL &= " and d.docid      =" & docid
             strSQL &= " and dt.docabb     = '" & Replace(docname, "'", "''") & "'"
