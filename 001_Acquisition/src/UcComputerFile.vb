@@ -234,18 +234,15 @@ Public Class UcComputerFile
     End Sub
 
     Private Sub txtAuthor_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAuthor.MouseHover
-        Dim toolTip1 As New ToolTip()
         toolTip1.SetToolTip(txtAuthor, MessageLanguage.getMessage(Me.GetType, "ระบุชื่อผู้แต่ง (กรณีมีผู้แต่งมากกว่า 1 คน ใช้ ""และ"" ในการเชื่อม)"))
     End Sub
 
 
     Private Sub txtISBN_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtISBN.MouseHover
-        Dim toolTip1 As New ToolTip()
         toolTip1.SetToolTip(txtISBN, MessageLanguage.getMessage(Me.GetType, "ระบุ ISBN ไม่เกิน 13 หลัก Ex.xxxxxxxxxxxxx"))
     End Sub
 
     Private Sub txtEdition_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtEdition.MouseHover
-        Dim toolTip1 As New ToolTip()
         toolTip1.SetToolTip(txtEdition, MessageLanguage.getMessage(Me.GetType, "ครั้งที่พิมพ์ กรณีที่ไม่ระบุครั้งที่พิมพ์บนหน้าปก ให้ระบุครั้งที่พิมพ์เป็น 1"))
     End Sub
 
@@ -450,6 +447,7 @@ Public Class UcComputerFile
         If r = Windows.Forms.DialogResult.OK Then
             Load_BookPublisher()
         End If
+        frm.Dispose()
     End Sub
 
     ''' <summary>
@@ -465,6 +463,7 @@ Public Class UcComputerFile
                 txtNetprice.Text = CDbl(frm._Currency).ToString("#,##0.00")
             End If
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub btnRate_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRate.MouseHover

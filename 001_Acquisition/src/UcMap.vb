@@ -249,19 +249,16 @@ Public Class UcMap
 
     Private Sub txtAuthor_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAuthor.MouseHover
 
-        Dim ToolTip1 As New ToolTip()
         ToolTip1.SetToolTip(Me.txtAuthor, getMessage(Me.GetType, "ระบุชื่อผู้แต่ง (กรณีมีผู้แต่งมากกว่า 1 คน ใช้ ""และ"" ในการเชื่อม)"))
 
     End Sub
 
     Private Sub txtISBN_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtISBN.MouseHover
-        Dim ToolTip1 As New ToolTip()
         ToolTip1.SetToolTip(Me.txtISBN, getMessage(Me.GetType, "ระบุ ISBN ไม่เกิน 13 หลัก Ex.xxxxxxxxxxxxx"))
 
     End Sub
 
     Private Sub txtEdition_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtEdition.MouseHover
-        Dim ToolTip1 As New ToolTip()
 
         ToolTip1.SetToolTip(Me.txtEdition, getMessage(Me.GetType, "ครั้งที่พิมพ์ กรณีที่ไม่ระบุครั้งที่พิมพ์บนหน้าปก ให้ระบุครั้งที่พิมพ์เป็น 1"))
 
@@ -451,6 +448,7 @@ Public Class UcMap
             ' selected automatically.
             Load_BookPublisher()
         End If
+        dlg.Dispose()
 
     End Sub
 
@@ -465,6 +463,7 @@ Public Class UcMap
                 txtNetprice.Text = CDbl(dlg._Currency).ToString("#,##0.00")
             End If
         End If
+        dlg.Dispose()
     End Sub
 
     Private Sub btnRate_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRate.MouseHover
