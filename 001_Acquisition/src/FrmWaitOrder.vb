@@ -100,40 +100,13 @@ Public Class FrmWaitOrder
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
                 End Try
-            ' Only the first approval sub-tab is rebuilt here, whichever sub-tab is showing. The
-            ' others are built only when tabApprove's selection changes.
+            ' The approval sub-tab that is showing is rebuilt here, through tabApprove's handler.
             Case 1
-                Try
-                    If Me.ucAPVResource IsNot Nothing Then
-                        TabPage4.Controls.Clear()
-                        Me.ucAPVResource.Dispose()
-                    End If
+                tabApprove_SelectedIndexChanged(tabApprove, EventArgs.Empty)
 
-                    Me.ucAPVResource = New UcCreateAPVResource
-                    TabPage4.Controls.Add(Me.ucAPVResource)
-                    ucAPVResource.Dock = DockStyle.Fill
-
-                Catch ex As Exception
-
-                End Try
-
-            ' This shares ucPO with tabPO's first case, so whichever of the two built it last, the
-            ' older panel is disposed before the new one takes its place.
+            ' The purchase order sub-tab that is showing is rebuilt here, through tabPO's handler.
             Case 2
-
-                Try
-                    If Me.ucPO IsNot Nothing Then
-                        TabPage6.Controls.Clear()
-                        Me.ucPO.Dispose()
-                    End If
-
-                    Me.ucPO = New UcPOCreateDoc
-                    TabPage6.Controls.Add(Me.ucPO)
-                    ucPO.Dock = DockStyle.Fill
-
-                Catch ex As Exception
-
-                End Try
+                tabPO_SelectedIndexChanged(tabPO, EventArgs.Empty)
         End Select
     End Sub
 
