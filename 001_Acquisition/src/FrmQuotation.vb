@@ -74,7 +74,7 @@ Public Class FrmQuotation
                     TabPage1.Controls.Add(objQuotation1)
                     objQuotation1.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
             Case 1
                 ''//รับใบเสนอราคา
@@ -120,7 +120,7 @@ Public Class FrmQuotation
                     TabPage7.Controls.Add(objHis)
                     objHis.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
         End Select
     End Sub
@@ -142,7 +142,7 @@ Public Class FrmQuotation
                     TabPage4.Controls.Add(objCompare1)
                     objCompare1.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
             Case 1
                 ''//ระบบประกาศ ประกาศรับข้อเสนอ
@@ -155,7 +155,7 @@ Public Class FrmQuotation
                     TabPage5.Controls.Add(objCompare2)
                     objCompare2.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
             Case 2
                 ''//ศูนย์จัดซื้อ
@@ -168,7 +168,7 @@ Public Class FrmQuotation
                     TabPage6.Controls.Add(objCompare3)
                     objCompare3.Dock = DockStyle.Fill
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
         End Select
     End Sub

@@ -53,7 +53,7 @@ Public Class FrmWaitOrder
                 ucAPVResource.Dock = DockStyle.Fill
 
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message)
             End Try
             tabSelect.SelectTab(1)
         End If
@@ -138,7 +138,7 @@ Public Class FrmWaitOrder
                     ucAPVDoc.Dock = DockStyle.Fill
 
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
             Case 2
                 Try
@@ -152,7 +152,7 @@ Public Class FrmWaitOrder
                     ucHistory.Dock = DockStyle.Fill
 
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
         End Select
     End Sub
@@ -185,7 +185,7 @@ Public Class FrmWaitOrder
                     ucPODoc.Dock = DockStyle.Fill
 
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message)
                 End Try
         End Select
     End Sub
