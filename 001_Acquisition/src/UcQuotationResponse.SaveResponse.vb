@@ -111,7 +111,7 @@ Partial Public Class UcQuotationResponse
                             n += 1
                         Next
                         MessageBox.Show("บันทึกข้อมูลเรียบร้อยแล้ว", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        dgvQuotationResource.Rows.RemoveAt(dgvQuotationResource.CurrentRow.Index)
+                        dgvQuotationResource.Rows.RemoveAt(i)
                         If CheckResource(_QTID) = True Then
                             strSQL = "update LIB_ACQSENDQUO set qtflag=1"
                             strSQL &= " where qtid=" & _QTID
@@ -242,7 +242,7 @@ Partial Public Class UcQuotationResponse
                             n += 1
                         Next
                         MessageBox.Show("บันทึกข้อมูลเรียบร้อยแล้ว", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        dgvQuotationResource.Rows.RemoveAt(dgvQuotationResource.CurrentRow.Index)
+                        dgvQuotationResource.Rows.RemoveAt(i)
                         If CheckResource(_QTID) = True Then
                             strSQL = "update LIB_ACQSENDQUO set qtflag=1"
                             strSQL &= " where qtid=" & _QTID
