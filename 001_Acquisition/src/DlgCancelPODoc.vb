@@ -192,7 +192,7 @@ Public Class DlgCancelPODoc
         ACQITEMAPVList = New ArrayList
         For Each row As DataGridViewRow In dgvResource.Rows
             ' Every grid row is taken, whatever its ColCheck state.
-            List.Add(row.Cells("Colacqbibid").Value.ToString)
+            If Not List.Contains(row.Cells("Colacqbibid").Value.ToString) Then List.Add(row.Cells("Colacqbibid").Value.ToString)
         Next
 
         If List.Count = 0 Then

@@ -27,7 +27,7 @@ Public Class UcPOCreateDoc
     Private rowCount As Integer
     Private pageNo As Integer
     ''' <summary>
-    ''' List holds the acqbibid of every displayed item. ACQITEMAPVList holds one acqitemid per
+    ''' List holds each displayed title's acqbibid once. ACQITEMAPVList holds one acqitemid per
     ''' entry, and ItemIDList is the same ids joined by commas for the IN clauses.
     ''' </summary>
     Private List As New ArrayList
@@ -295,7 +295,7 @@ Public Class UcPOCreateDoc
         List = New ArrayList
         ACQITEMAPVList = New ArrayList
         For Each row As DataGridViewRow In dgvResource.Rows
-            List.Add(row.Cells("Colacqbibid").Value.ToString())
+            If Not List.Contains(row.Cells("Colacqbibid").Value.ToString()) Then List.Add(row.Cells("Colacqbibid").Value.ToString())
         Next
         ' When the grid is empty, ItemIDList keeps the value from the previous call, so callers
         ' must test List.Count before using it.
