@@ -911,4 +911,25 @@ Public Class AcqJobTests
         Assert.Equal({"บันทึกข้อมูลเรียบร้อยแล้ว"}, asked)
         Assert.Equal("0", Scalar("select discount from lib_acqitem where acqbibid = :b", New SQLParam(":b", acqbibid)))
     End Sub
+
+    <Fact>
+    Public Sub A12_TitleApprovedAtTwoPricesGoesOnItsOrderOnceACopy()
+        ' Vendor 5's approved title: two copies at 100 and one at 120, so the order page lists it twice.
+        Dim acqbibid = Scalar("select nvl(max(acqbibid), 0) + 1 from lib_acqbib")
+        db.Execute("insert into lib_acqbib (acqbibid, title, author, publisherid, prioid, mattypeid, repeatflag) values (:b, 'Two Prices', 'Writer', 2, 3, 1, 0)", New SQLParam(":b", acqbibid))
+        For Each price In {"100", "100", "120"}
+            db.Execute("insert into lib_acqitem (acqitemid, acqbibid, vdid, processid, price, netprice, discount, upid, locationid, acqtypeid, itemstatus) select nvl(max(acqitemid), 0) + 1, :b, 5, 304, :p, :n, 0, 1, 1, 4, 12 from lib_acqitem", New SQLParam(":b", acqbibid), New SQLParam(":p", price), New SQLParam(":n", price))
+        Next
+        Dim form = Open("waitorder")
+        Dim sel = Field(Of TabControl)(form, "tabSelect")
+        Dim asked = Run("OK", Sub() sel.SelectedIndex = 2)
+        Dim po = Field(Of UserControl)(form, "ucPO")
+        Dim vendors = Field(Of DataGridView)(po, "dgvPO")
+        Choose(vendors, "Colvdid1", "5")
+        Session.Raise(po, "dgvPO_SelectionChanged", vendors, EventArgs.Empty)
+        Assert.Equal(2, Field(Of DataGridView)(po, "dgvResource").Rows.Cast(Of DataGridViewRow).Count(Function(r) CStr(r.Cells("Colacqbibid").Value) = acqbibid))
+        asked = Run("Yes", Sub() Session.Raise(po, "btnCreatePO_Click", Nothing, EventArgs.Empty))
+        form.Close()
+        Assert.True(Scalar("select count(*) from lib_acqorderitem o join lib_acqitem i on o.acqitemid = i.acqitemid where i.acqbibid = :b", New SQLParam(":b", acqbibid)) = "3", String.Join(" | ", asked))
+    End Sub
 End Class

@@ -518,4 +518,40 @@ Public Class QuotationBookFairEDBTests
             db.Execute("delete from lib_acqedborder where edborid = 903")
         End Try
     End Sub
+
+    <Fact>
+    Public Sub A13_ResponseSavedForTheTickedTitleTakesThatTitleOffTheList()
+        ' A request for two titles sent to vendors 1 and 4.
+        Dim qtid = Scalar("select nvl(max(qtid), 0) + 1 from lib_acqquotation")
+        Dim bibs As New List(Of String)
+        For Each title In {"Aa Quoted First", "Bb Quoted Second"}
+            Dim b = Scalar("select nvl(max(acqbibid), 0) + 1 from lib_acqbib")
+            db.Execute("insert into lib_acqbib (acqbibid, title, author, publisherid, prioid, mattypeid, repeatflag) values (:b, :t, 'Writer', 2, 3, 1, 0)", New SQLParam(":b", b), New SQLParam(":t", title))
+            db.Execute("insert into lib_acqitem (acqitemid, acqbibid, vdid, processid, upid, locationid, acqtypeid) select nvl(max(acqitemid), 0) + 1, :b, 1, 401, 1, 1, 2 from lib_acqitem", New SQLParam(":b", b))
+            db.Execute("insert into lib_acqquotationlist (qtid, acqitemid, qtflag) select :q, max(acqitemid), 0 from lib_acqitem", New SQLParam(":q", qtid))
+            bibs.Add(b)
+        Next
+        db.Execute("insert into lib_acqquotation (qtid, qunumber, qtenddate, qtflag) values (:q, 'Q-TWO', '25991231', 0)", New SQLParam(":q", qtid))
+        db.Execute("insert into lib_acqsendquo (qtid, vdid, qtflag) select :q, vdid, 0 from lib_acqvendor where vdid in (1, 4)", New SQLParam(":q", qtid))
+        ' The quotation screen, as its pinned shortcut opens it (the menu holds no node for it).
+        Dim form As Form = Nothing
+        Session.Answering("OK", Sub()
+                                    menu.CallShortcut("Acquisition.FrmQuotation", New String() {})
+                                    form = BelsaVik.PublicVar.MainForm.ActiveMdiChild
+                                End Sub)
+        Dim response = Page(form, "TabControl1", 1)
+        Dim docs = Session.Find(Of BelsaVik.TreeGridView)(response, "dgvQuotation")
+        docs.Rows.Cast(Of BelsaVik.TreeGridNode).Single(Function(n) n.Level = 1 AndAlso CStr(n.Cells("ColQTID").Value) = qtid).Expand()
+        docs.CurrentCell = docs.Rows.Cast(Of DataGridViewRow).Single(Function(n) CStr(n.Cells("ColQTID").Value) = qtid AndAlso CStr(n.Cells("ColVDID").Value) = "1").Cells("ColKey")
+        ' The first title stays ticked while the arrow key moves the current row to the second.
+        Dim grid = Session.Find(Of DataGridView)(response, "dgvQuotationResource")
+        grid.CurrentCell = grid.Rows(1).Cells("ColNo")
+        Dim asked = Respond(response, "Q-1", "100", "90")
+        Assert.True(Scalar("select count(*) from lib_acqresponse r join lib_acqitem i on r.acqitemid = i.acqitemid where r.qtid = " & qtid & " and i.acqbibid = " & bibs(0)) = "1", String.Join(" | ", asked))
+        Assert.Equal({bibs(1)}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("ColACQBIBID").Value)).ToArray)
+        ' Mono raises the vendor list's SelectionChanged while the page is disposed, which reloads an emptied grid.
+        Session.Answering("OK", Sub() form.Close())
+        ' Set aside, out of the other quotation tests' lists.
+        db.Execute("update lib_acqitem set processid = 99 where acqbibid in (" & bibs(0) & ", " & bibs(1) & ")")
+    End Sub
 End Class
