@@ -932,4 +932,15 @@ Public Class AcqJobTests
         form.Close()
         Assert.True(Scalar("select count(*) from lib_acqorderitem o join lib_acqitem i on o.acqitemid = i.acqitemid where i.acqbibid = :b", New SQLParam(":b", acqbibid)) = "3", String.Join(" | ", asked))
     End Sub
+
+    <Fact>
+    Public Sub A10_OfficerWhoseMemberTypeHasNoSuggestionRightMayNotSuggest()
+        ' Only lecturers (member type 2) may suggest here; the officer is a student (type 1).
+        db.Execute("update lib_acqpossuggest set positionid = 2")
+        Try
+            Assert.False(New Global.Acquisition.Policy().GetPosSuggestByOfficerid(BelsaVik.Member.Users.UserID))
+        Finally
+            db.Execute("update lib_acqpossuggest set positionid = 1")
+        End Try
+    End Sub
 End Class
