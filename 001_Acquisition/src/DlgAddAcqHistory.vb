@@ -113,9 +113,9 @@ Public Class DlgAddAcqHistory
     Private Function InsertData() As Boolean
         Dim isSuccess As Boolean = False
         Dim invoiceFile As FileInfo = Nothing
-        Dim sysdate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False)
+        Dim sysdate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
         Dim sysdateYYMMDD As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd", False)
-        Dim tmp() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" "c)
+        Dim tmp() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" "c)
         Dim sysdateser As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True)
         Dim systimeser As String = objClass.GetServerTime()
         ' The invoice ID is generated first so the uploaded file and PICTUREPATH share one name.

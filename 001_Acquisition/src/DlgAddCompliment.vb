@@ -153,7 +153,7 @@ Public Class DlgAddCompliment
         Dim result As Boolean
 
         Dim repRecord As Boolean = False
-        Dim serverDateStr As String = Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False)
+        Dim serverDateStr As String = Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
 
         Dim serverDate As String = Dates.DateTime.GetServerDateTime("yyMMdd", False)
         Dim mDate() As String = BelsaVik.Dates.DateTime.GetServerDateTime(, True).Split(" ")
@@ -249,7 +249,7 @@ Public Class DlgAddCompliment
         Dim result As Boolean
 
         Dim repRecord As Boolean = False
-        Dim serverDateStr As String = Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False)
+        Dim serverDateStr As String = Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
 
         Dim serverDate As String = Dates.DateTime.GetServerDateTime("yyMMdd", False)
         Dim mDate() As String = BelsaVik.Dates.DateTime.GetServerDateTime(, True).Split(" ")
@@ -339,7 +339,7 @@ Public Class DlgAddCompliment
         Dim result As Boolean
 
         Dim repRecord As Boolean = False
-        Dim serverDateStr As String = Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False)
+        Dim serverDateStr As String = Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
 
         Dim serverDate As String = Dates.DateTime.GetServerDateTime("yyMMdd", False)
         Dim mDate() As String = BelsaVik.Dates.DateTime.GetServerDateTime(, True).Split(" ")

@@ -755,9 +755,9 @@ Public Class DlgImportItem
         Dim result As Boolean
         Dim success As Boolean = False
 
-        Dim strDateTemp As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False)
+        Dim strDateTemp As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
         Dim adjustDateValue As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd", False)
-        Dim arrDate() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" ")
+        Dim arrDate() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" ")
         Dim objExec As New BelsaVik.Database.DbExecute
 
         Dim oraConnect As New Oracle.ManagedDataAccess.Client.OracleConnection
@@ -797,9 +797,9 @@ Public Class DlgImportItem
         Dim result As Boolean
         Dim success As Boolean = False
 
-        Dim strDateTemp As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False)
+        Dim strDateTemp As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
         Dim adjustDateValue As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd", False)
-        Dim arrDate() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" ")
+        Dim arrDate() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" ")
         Dim objExec As New BelsaVik.Database.DbExecute
 
         Dim oraConnect As New Oracle.ManagedDataAccess.Client.OracleConnection

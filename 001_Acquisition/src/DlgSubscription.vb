@@ -234,9 +234,9 @@ Public Class DlgSubscription
         Dim bibid As String = ""
         forBindingOnly = 1 'เล่มนี้(กำลัง)ส่งเข้าเล่ม
         Dim newBibFlag As Boolean = False 'ยังไม่มีใน lib_acqbib ท้าต้อง insert เพิ่ม
-        Dim TransID As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False)
+        Dim TransID As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
         Dim acqItemDate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd", False)
-        Dim userNow As String() = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" "c)
+        Dim userNow As String() = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" "c)
         Dim db As New BelsaVik.Database.DbExecute
         Dim cnoci As New OracleConnection
         If (db.OpenConn(cnoci)) Then

@@ -686,9 +686,9 @@ Public Class FrmImportItem
     Private Function Insert_CMP(ByVal _book As AcqResourceType.Book) As Boolean
 
         Dim check As Boolean = False
-        Dim _CMPDATE As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False)
+        Dim _CMPDATE As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
         Dim YEARDAY As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd", True)
-        Dim datetime() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(CChar(" "))
+        Dim datetime() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(CChar(" "))
 
         Dim db As New DbExecute
         Dim conn As New OracleConnection
@@ -770,9 +770,9 @@ Public Class FrmImportItem
     Private Function Insert_Thanks(ByVal _book As AcqResourceType.Book) As Boolean
 
         Dim check As Boolean = False
-        Dim _CMPDATE As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False)
+        Dim _CMPDATE As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
         Dim YEARDAY As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd", True)
-        Dim datetime() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(CChar(" "))
+        Dim datetime() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(CChar(" "))
 
         Dim db As New DbExecute
         Dim conn As New OracleConnection

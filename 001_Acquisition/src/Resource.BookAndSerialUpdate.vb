@@ -452,10 +452,10 @@ Partial Public Class Resource
         Dim lastupdate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True)
         Dim ret As Boolean = False
         Dim IndexAdd As Boolean = False
-        Dim strDate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1")
+        Dim strDate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1")
         Dim strDate2 As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd")
 
-        Dim arrDate() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" ")
+        Dim arrDate() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" ")
 
         Dim bCheckNum As Boolean = False
         Dim ckIndexRemove As Boolean = False

@@ -334,9 +334,9 @@ Partial Public Class UcComplimentResource
         Dim BibID1 As String = objSuggestion._ACQBIBID
         Dim whatDoing As Integer = -1
         Dim IsImport As Boolean = False
-        Dim _AcqNo As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False)
+        Dim _AcqNo As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
         Dim _AcqNo1 As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd", True)
-        Dim temp() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" ")
+        Dim temp() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" ")
 
         ' The wait cursor is reset in Finally and again after the If, so it is restored on every
         ' path.
@@ -437,9 +437,9 @@ Partial Public Class UcComplimentResource
         Dim BibID1 As String = objSuggestion._ACQBIBID
         Dim whatDoing As Integer = -1
         Dim IsImport As Boolean = False
-        Dim _AcqNo As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False)
+        Dim _AcqNo As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
         Dim _AcqNo1 As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd", True)
-        Dim temp() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" ")
+        Dim temp() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" ")
 
         Cursor = Cursors.WaitCursor
 

@@ -35,9 +35,9 @@ Partial Public Class UcComplimentResource
         Dim ACQITEMID As Integer = -1
         Dim flag As Boolean = False
 
-        Dim yyyymmddffff As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False)
+        Dim yyyymmddffff As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
         Dim yymmdd As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd", True)
-        Dim server_date_time() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" "c)
+        Dim server_date_time() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" "c)
 
         Me.Cursor = Cursors.WaitCursor
         Dim cnStr As Boolean = False

@@ -427,8 +427,8 @@ Partial Public Class UcThanksResource
         Dim suggestacqid As String = objSuggestion._ACQBIBID
         Dim suggesttypeid As Integer = -1
         Dim req_assign As Boolean = False
-        Dim acqdateid As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False)
-        Dim arrDate() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" "c)
+        Dim acqdateid As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
+        Dim arrDate() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" "c)
         ' The wait cursor is reset both in Finally and after a failed connection.
         Me.Cursor = Cursors.WaitCursor
         Dim ACQYEAR As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd", False)
