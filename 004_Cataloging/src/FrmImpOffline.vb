@@ -401,7 +401,7 @@ Public NotInheritable Class FrmImpOffline
         Dim pattern As String = "[\p{P}\p{S}\s]"
         Dim bibid As String = ""
         ' This value fills tag 005. The yyMMdd value below feeds the first six characters of 008.
-        Dim accessDate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False)
+        Dim accessDate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
         Dim updatedate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyMMdd", False)
 
         Dim cn As New Oracle.ManagedDataAccess.Client.OracleConnection

@@ -158,7 +158,7 @@ Public NotInheritable Class FrmMergeBib
 
         ' Both stamps come from the server clock. lastUpdate fills 005, and curDate fills the
         ' first six characters of 008.
-        Dim lastUpdate As String = Dates.DateTime.GetServerDateTime("yyyyMMddhhmmss.ff1", False)
+        Dim lastUpdate As String = Dates.DateTime.GetServerDateTime("yyyyMMddhh24miss.ff1", False)
         Dim curDate As String = Dates.DateTime.GetServerDateTime("yyMMdd", True)
 
         e.Result = False
