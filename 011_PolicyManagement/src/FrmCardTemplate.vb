@@ -125,7 +125,7 @@ Public Class FrmCardTemplate
         If Me.mode = OpenMode.New_Record OrElse Me.mode = OpenMode.Copy_Record Then
             ' The server time string is split on its space: element 0 holds the "yyyyMMdd" date
             ' and element 1 the "hhmmss" time.
-            Dim currdate As String() = Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" "c)
+            Dim currdate As String() = Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" "c)
             Dim cnt As Integer
 
             ' Names are compared lower-cased and are stored lower-cased, so names differing only
@@ -195,7 +195,7 @@ Public Class FrmCardTemplate
                 End Try
             End If
         ElseIf Me.mode = OpenMode.Edit_Record Then
-            Dim currdate As String() = Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" "c)
+            Dim currdate As String() = Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" "c)
             Dim cnt As Integer
 
             ' The template's own row is excluded so it can be saved again under its current name.

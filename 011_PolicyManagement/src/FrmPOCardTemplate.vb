@@ -125,7 +125,7 @@ Public Class FrmPOCardTemplate
 
         ' The server time is split at the space into a date part and a time part for actdate and
         ' acttime. It is taken before the connection opens.
-        Dim actdtm() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" "c)
+        Dim actdtm() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" "c)
 
         Dim db As New DbExecute
         With db
@@ -254,7 +254,7 @@ Public Class FrmPOCardTemplate
         ElseIf result > "0" Then
             MessageBox.Show(getMessage("ชื่อ template ""{0}"" มีอยู่แล้วไม่สามารถซ้ำได้", cardname), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Else
-            Dim actdtm() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" "c)
+            Dim actdtm() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" "c)
             With db
                 If .OpenConn(Nothing) Then
                     Dim oraCmd As OracleCommand = db.Conn.CreateCommand

@@ -454,7 +454,7 @@ Public Class FrmPOOfficer
     End Sub
     Private Function DeleteOfficer(ByVal officerid As String) As Boolean
         Dim bol As Boolean = True
-        Dim datetimenow As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True)
+        Dim datetimenow As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True)
         ' The split needs exactly one space in the format string. s(0) gets the date part and s(1)
         ' the time part.
         Dim s() As String = datetimenow.Split(CChar(" "))

@@ -520,7 +520,7 @@ Public Class SRLFunction
 
     Public Sub saveHistory(ByVal id As String, ByVal action As Integer)
         Dim subId As Integer = 10
-        Dim dt As String() = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" "c)
+        Dim dt As String() = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" "c)
         Dim err As String = ""
 
         Dim dtb As New DbExecute
