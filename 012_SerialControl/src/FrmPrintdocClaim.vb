@@ -127,7 +127,7 @@ Public Class FrmPrintdocClaim
         Dim DbE As New BelsaVik.Database.DbExecute
         ' The server time is split at the space into date and time, and each part is stored as a
         ' number. A time such as 093005 is therefore saved as 93005.
-        Dim Strcurdate() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" ")
+        Dim Strcurdate() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" ")
         strSQL = "insert into lib_srlclaimhistory(claimlstid,dateact,timeact,officerid,locationid,vdid)"
         strSQL &= "values(:claimlstid"
         strSQL &= ",:dateact"

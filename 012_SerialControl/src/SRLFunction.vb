@@ -543,7 +543,7 @@ Public Class SRLFunction
         ' Appends one history row. tmp(0) is the date and tmp(1) the time, split at the single
         ' space of the format.
         Dim idx As Integer = 10
-        Dim tmp() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hhmmss", True).Split(" "c)
+        Dim tmp() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" "c)
         Dim err As String = ""
         Dim data As New DbExecute
         If data.OpenConn() Then
