@@ -426,7 +426,7 @@ Public Class FrmImportItem
                                 ' out to 0.
                                 book.NETPRICE = book.PRICE
                             End If
-                            If book.PRICE <> "0.00" And book.NETPRICE <> "0.00" AndAlso CDbl(book.PRICE) <> 0 Then
+                            If book.NETPRICE <> "0.00" AndAlso CDbl(book.PRICE) <> 0 Then
                                 ' Discount as a percentage of the list price. PRICE 250 and NET
                                 ' PRICE 200 give (250 - 200) / 250 * 100 = 20, stored as "20.00".
                                 ' A list price that reads as zero, however written, skips the
@@ -534,7 +534,7 @@ Public Class FrmImportItem
                             If book.NETPRICE = "" Then
                                 book.NETPRICE = book.PRICE
                             End If
-                            If book.PRICE <> "0.00" And book.NETPRICE <> "0.00" AndAlso CDbl(book.PRICE) <> 0 Then
+                            If book.NETPRICE <> "0.00" AndAlso CDbl(book.PRICE) <> 0 Then
                                 book.DISCOUNT = CDbl(((CDbl(book.PRICE) - CDbl(book.NETPRICE)) / CDbl(book.PRICE)) * 100).ToString("###0.00")
                             Else
                                 book.DISCOUNT = "0.00"
@@ -619,7 +619,7 @@ Public Class FrmImportItem
                             If book.NETPRICE = "" Then
                                 book.NETPRICE = book.PRICE
                             End If
-                            If book.PRICE <> "0.00" And book.NETPRICE <> "0.00" AndAlso CDbl(book.PRICE) <> 0 Then
+                            If book.NETPRICE <> "0.00" AndAlso CDbl(book.PRICE) <> 0 Then
                                 book.DISCOUNT = CDbl(((CDbl(book.PRICE) - CDbl(book.NETPRICE)) / CDbl(book.PRICE)) * 100).ToString("###0.00")
                             Else
                                 book.DISCOUNT = "0.00"
