@@ -102,7 +102,7 @@ Public Class UcCompare
                                 .Rows(I).Item("qtyitem") = rQTY
                             Else
                                 .Rows(I).Item("qtyitem") = rQTY
-                                rQTY = CInt(.Rows(I).Item("quantity").ToString) - rQTY
+                                rQTY = 0
                             End If
                         End If
                     Next
@@ -202,9 +202,11 @@ Public Class UcCompare
                         Dim SumVD As Integer = 0
                         Dim QtyVd As Integer = 0
 
-                        ' Needed and quoted totals are read from the current row, not from dgvR.
-                        SumQTY = CInt(dgvCompareResource.CurrentRow.Cells("ColQTY").Value.ToString)
-                        SumVD = CInt(dgvCompareResource.CurrentRow.Cells("ColQuoQTY").Value.ToString)
+                        ' Making dgvR the current row reloads the detail grid for this title.
+                        If dgvR IsNot dgvCompareResource.CurrentRow Then dgvCompareResource.CurrentCell = dgvR.Cells(0)
+                        ' Needed and quoted totals are read from dgvR.
+                        SumQTY = CInt(dgvR.Cells("ColQTY").Value.ToString)
+                        SumVD = CInt(dgvR.Cells("ColQuoQTY").Value.ToString)
                         QtyVd = 0
                         Dim rowB() As DataRow
                         Dim Str As String
@@ -325,9 +327,11 @@ Public Class UcCompare
 
                                 Next
                                 ' Reloading clears both grids, so the saved title disappears from
-                                ' the list if the query no longer returns it.
+                                ' the list if the query no longer returns it. The rows it adds are
+                                ' unticked, so no other title is left to save.
                                 MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "บันทึกข้อมูลเรียบร้อยแล้ว"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                                 Load_CompareResource()
+                                Exit For
                             End If
 
                         Catch ex As Exception
@@ -336,7 +340,7 @@ Public Class UcCompare
                     End If
                 Next
             Catch ex As Exception
-
+                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 3, 1) + vbCrLf + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End Try
 
         End If
@@ -356,6 +360,7 @@ Public Class UcCompare
         If FrmSub.ShowDialog = Windows.Forms.DialogResult.OK Then
             Load_CompareResource()
         End If
+        FrmSub.Dispose()
 
     End Sub
 
