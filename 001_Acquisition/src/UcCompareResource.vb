@@ -235,13 +235,14 @@ Public Class UcCompareResource
                                     End If
                                     If MessageBox.Show(BelsaVik.MessageLanguage.getMessage(Me.GetType, "วันสิ้นสุดการเสนอราคาคือวันที่ {0} vbCrLf ต้องการสิ้นสุดการเสนอราคาหรือไม่", strEndDate), "",
                                                        MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                                        Dim frmExpire As New FrmExpireQuotation
                                         Dim strReason As String = ""
-                                        If frmExpire.ShowDialog() = DialogResult.OK Then
-                                            strReason = frmExpire._Reason
-                                        Else
-                                            Exit Sub
-                                        End If
+                                        Using frmExpire As New FrmExpireQuotation
+                                            If frmExpire.ShowDialog() = DialogResult.OK Then
+                                                strReason = frmExpire._Reason
+                                            Else
+                                                Exit Sub
+                                            End If
+                                        End Using
                                         For i As Integer = 0 To dtItem.Rows.Count - 1
                                             itemList.Add(dtItem.Rows(i).Item("acqitemid").ToString)
                                         Next
