@@ -22,6 +22,7 @@ Public Class UcComplimentReceipt
     Dim objPolicy As New Policy
     Dim objDoc As New AcqDocumentClass
     Dim CMPIDList As New ArrayList
+    Dim searchMode As Boolean = False
 
 #End Region
 
@@ -109,6 +110,11 @@ Public Class UcComplimentReceipt
             End If
             dt = db.GetRows(strSQL)
             If dt Is Nothing OrElse dt.Rows.Count = 0 Then
+                If dt Is Nothing Then
+                    dt = New DataTable
+                    dt.Columns.Add("VDID", GetType(String))
+                    dt.Columns.Add("VDNAME", GetType(String))
+                End If
                 rowVD = dt.NewRow
                 rowVD("VDID") = "9999"
                 rowVD("VDNAME") = getMessage(Me.[GetType](), "[ทั้งหมด]")
@@ -257,8 +263,8 @@ Public Class UcComplimentReceipt
                     strSQL += " and d.vdid = v.vdid"
                     strSQL += " and d.officerid = (select o.officerid from lib_ptofficer o where d.officerid=o.officerid)"
                     ' Without search, only letters with sendflag 1 are listed. Every reload that
-                    ' passes search False shows this set, including the reloads from paging,
-                    ' refresh and the response dialog.
+                    ' passes search False shows this set, including the reloads from refresh,
+                    ' the response dialog, and paging when the last load was not a search.
                     strSQL += " and d.sendflag=1"
                     strSQL += " order by d.cmpid"
                 Else
@@ -276,7 +282,7 @@ Public Class UcComplimentReceipt
 
             End If
 
-
+            searchMode = search
             dt = db.GetRows(strSQL)
             If dt Is Nothing OrElse dt.Rows.Count = 0 Then
                 dgvCMPDocument.Rows.Clear()
@@ -619,25 +625,25 @@ Public Class UcComplimentReceipt
 
     Private Sub btnFirst_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFirst.Click
         pageNo = 0
-        Load_CMPDocument(pageNo, False)
+        Load_CMPDocument(pageNo, searchMode)
     End Sub
 
     Private Sub btnPrev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrev.Click
         ' pageNo changes before the load, and Load_CMPDocument stores it again from its page
         ' argument.
         pageNo -= 1
-        Load_CMPDocument(pageNo, False)
+        Load_CMPDocument(pageNo, searchMode)
     End Sub
 
     Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
         pageNo += 1
-        Load_CMPDocument(pageNo, False)
+        Load_CMPDocument(pageNo, searchMode)
     End Sub
 
     Private Sub txtPage_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPage.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
-                If Not IsNumeric(txtPage.Text) Then Exit Sub
+                If Not IsNumeric(txtPage.Text) OrElse CInt(txtPage.Text) < 1 Then Exit Sub
                 Me.Cursor = Cursors.WaitCursor
                 ' The page box is 1-based and Load_CMPDocument takes a 0-based page.
                 Load_CMPDocument(CInt(txtPage.Text) - 1, False)
@@ -686,7 +692,7 @@ Public Class UcComplimentReceipt
     Private Sub btnLast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLast.Click
         ' pageCount is 1-based, so the last page index is pageCount - 1.
         pageNo = pageCount - 1
-        Load_CMPDocument(pageNo, False)
+        Load_CMPDocument(pageNo, searchMode)
     End Sub
 
 
