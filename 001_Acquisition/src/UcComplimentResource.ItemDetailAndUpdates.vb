@@ -27,21 +27,30 @@ Partial Public Class UcComplimentResource
         Dim ErrorSource As String = ""
 
         Dim db As New BelsaVik.Database.DbExecute
+        Dim connet As New OracleConnection
+        If db.OpenConn(connet) = False Then Return False
+        Dim func As OracleCommand = connet.CreateCommand
+        Dim trans As OracleTransaction = connet.BeginTransaction
+        func.Transaction = trans
         Try
             strSQL = "UPDATE LIB_ACQITEM "
             strSQL &= " SET  PROCESSID=100"
             strSQL &= " WHERE ACQITEMID=" & (dgvSuggestion.CurrentRow.Cells("ColACQITEMID").Value.ToString)
-            db.Execute(strSQL)
+            func.CommandText = strSQL
+            func.ExecuteNonQuery()
 
             ' The history entry is written only after the status update has run without an
             ' exception.
             strSQL = objResource.Insert_ResourceHistory(dgvSuggestion.CurrentRow.Cells("ColACQITEMID").Value.ToString, PROCESSID, "")
-            db.Execute(strSQL)
+            func.CommandText = strSQL
+            func.ExecuteNonQuery()
+            trans.Commit()
             Return True
         Catch ex As Exception
+            trans.Rollback()
             Return False
         Finally
-            db.CloseConn()
+            db.CloseConn(connet)
         End Try
     End Function
 
@@ -74,7 +83,7 @@ Partial Public Class UcComplimentResource
 
             ' With ckbVendor ticked, every row from the same source as the first ticked row is
             ' ticked too, including rows later in this loop.
-            If ckbVendor.Checked = True And Publisher <> "0" Then
+            If ckbVendor.Checked = True And Publisher <> "0" And Publisher <> "" Then
                 If row.Cells("ColPUBLISHERID").Value.ToString = Publisher Then
                     row.Cells(0).Value = True
                 End If
@@ -255,8 +264,9 @@ Partial Public Class UcComplimentResource
                         If editmode = False Then
                             Try
 
-                                ' The panel is cleared only when a media control was created
-                                ' earlier, so other controls already in the panel stay.
+                                ' The panel is cleared before the media control is added, so no
+                                ' other control stays in the panel.
+                                pnlDetail.Controls.Clear()
                                 If objMedia IsNot Nothing Then
                                     pnlDetail.Controls.Clear()
                                     objMedia.Dispose()
