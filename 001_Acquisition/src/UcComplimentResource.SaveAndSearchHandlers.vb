@@ -83,6 +83,7 @@ Partial Public Class UcComplimentResource
                     If BelsaVik.ISBN_ISSN.Verify(ObjBook.ISBN) = False Then
                         If MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "ระบุ ISBN : {0} ไม่ถูกต้อง  vbCrLf  ต้องการทำงานต่อหรือไม่", ObjBook.ISBN), "", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes Then
                         Else
+                            Exit Select
                         End If
                     End If
                 End If
@@ -154,6 +155,7 @@ Partial Public Class UcComplimentResource
                     If BelsaVik.ISBN_ISSN.Verify(ObjItems.ISSN) = False Then
                         If MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "ระบุ ISSN : {0} ไม่ถูกต้อง  vbCrLf  ต้องการทำงานต่อหรือไม่", ObjItems.ISSN), "", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes Then
                         Else
+                            Exit Select
                         End If
                     End If
                 End If
@@ -228,6 +230,7 @@ Partial Public Class UcComplimentResource
                     If BelsaVik.ISBN_ISSN.Verify(ObjMap.ISBN) = False Then
                         If MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "ระบุ ISBN : {0} ไม่ถูกต้อง  vbCrLf  ต้องการทำงานต่อหรือไม่", ObjMap.ISBN), "", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes Then
                         Else
+                            Exit Select
                         End If
                     End If
                 End If
@@ -300,6 +303,7 @@ Partial Public Class UcComplimentResource
                     If BelsaVik.ISBN_ISSN.Verify(ObjMedia.ISBN) = False Then
                         If MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "ระบุ ISBN : {0} ไม่ถูกต้อง  vbCrLf  ต้องการทำงานต่อหรือไม่", ObjMedia.ISBN), "", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes Then
                         Else
+                            Exit Select
                         End If
                     End If
                 End If
