@@ -108,11 +108,12 @@ Public Class UcEDBSuggest
     End Sub
 
     Private Sub btnAddPublisher_Click(sender As System.Object, e As System.EventArgs) Handles btnAddPublisher.Click
-        Dim frm As New FrmAddVendor(False, False, False, False, False, True)
+        Using frm As New FrmAddVendor(False, False, False, False, False, True)
 
-        If frm.ShowDialog = DialogResult.OK Then
-            Load_Vendor()
-        End If
+            If frm.ShowDialog = DialogResult.OK Then
+                Load_Vendor()
+            End If
+        End Using
     End Sub
 
 End Class
