@@ -70,6 +70,7 @@ Public Class UcExamineStatistic
         Try
             Dim dtb As New DataTable
             Dim dbExc As DbExecute
+            Dim strPatron As String = If(Me.cmbPatron.SelectedValue Is Nothing, "9999", Me.cmbPatron.SelectedValue.ToString)
 
 
             ' English prefers English names and falls back to Thai; the other branch does the
@@ -88,8 +89,8 @@ Public Class UcExamineStatistic
 
                 ' 9999 is the all-members entry added in Load_Patron, so it applies no officer
                 ' filter.
-                If Me.cmbPatron.SelectedValue.ToString <> "9999" Then
-                    strSQL &= " AND I.OFFICERID = '" & Me.cmbPatron.SelectedValue.ToString.Replace("'", "''") & "'"
+                If strPatron <> "9999" Then
+                    strSQL &= " AND I.OFFICERID = '" & strPatron.Replace("'", "''") & "'"
                 End If
 
                 ' Both ends are inclusive and compared as yyyyMMdd text, which sorts in date
@@ -107,8 +108,8 @@ Public Class UcExamineStatistic
                 strSQL &= " AND A.PREFIXID = B.PREFIXID"
                 strSQL &= " AND I.OFFICERID=A.MEMBERID"
 
-                If Me.cmbPatron.SelectedValue.ToString <> "9999" Then
-                    strSQL &= " AND I.OFFICERID = '" & Me.cmbPatron.SelectedValue.ToString.Replace("'", "''") & "'"
+                If strPatron <> "9999" Then
+                    strSQL &= " AND I.OFFICERID = '" & strPatron.Replace("'", "''") & "'"
                 End If
 
                 strSQL &= " AND I.EXCDATE BETWEEN  '" & Me.dtpFrom.Value.ToString("yyyyMMdd") & "' AND '" & Me.dtpTo.Value.ToString("yyyyMMdd") & "'"
@@ -211,9 +212,10 @@ Public Class UcExamineStatistic
                 dr("serverdate") = objClass.ConvertLongDate(Dates.DateTime.GetServerDateTime("yyyyMMdd", True))
             End If
         Next
-        Dim popup As New FrmShowDocument(dtPrint, FrmShowDocument.Doc.statexamine)
-        If popup.ShowDialog() = DialogResult.OK Then
-        End If
+        Using popup As New FrmShowDocument(dtPrint, FrmShowDocument.Doc.statexamine)
+            If popup.ShowDialog() = DialogResult.OK Then
+            End If
+        End Using
         Cursor = Cursors.Default
     End Sub
 End Class
