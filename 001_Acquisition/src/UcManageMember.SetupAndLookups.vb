@@ -65,8 +65,13 @@ Partial Public Class UcManageMember
             ' The budget list is filtered by the same status as the request listing.
             BudgetSearch = objAcqSrl.QueryBudgetSearch(status)
             If BudgetSearch Is Nothing OrElse BudgetSearch.Rows.Count = 0 Then
-                ' Both branches are identical. The "all" row is added after the data rows, so it
+                ' Both branches bind the same way. The "all" row is added after the data rows, so it
                 ' sits at the bottom of the list and is preselected by its "9999" value.
+                If BudgetSearch Is Nothing Then
+                    BudgetSearch = New DataTable
+                    BudgetSearch.Columns.Add("UPID")
+                    BudgetSearch.Columns.Add("UNITNAME")
+                End If
                 drNew = BudgetSearch.NewRow
                 drNew("UPID") = "9999"
                 drNew("UNITNAME") = BelsaVik.MessageLanguage.getMessage(Me.GetType(), "[ทั้งหมด]")
