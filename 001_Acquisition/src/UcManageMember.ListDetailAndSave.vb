@@ -288,7 +288,7 @@ Partial Public Class UcManageMember
                 txtJIssn.Text = dr.Item("isbn").ToString
                 ' A vdid of "0" selects the first vendor entry and replaces the vendor chosen
                 ' above.
-                If IsDBNull(dr.Item("vdid").ToString) OrElse dr.Item("vdid") = "0" Then
+                If IsDBNull(dr.Item("vdid")) OrElse dr.Item("vdid").ToString = "0" Then
                     cmbVendor.SelectedIndex = 0
                 Else
                     SelectValue(cmbVendor, dr.Item("vdid").ToString)
@@ -581,7 +581,7 @@ Partial Public Class UcManageMember
             End If
 
             ' Any exception below, including one from a missing current row, is dropped without a
-            ' message, and the previous detail stays shown.
+            ' message; the row ids are cleared, and the previous detail stays shown.
             BIBID = dgvSuggestion.CurrentRow.Cells("Colbibid").Value.ToString
             LocationID = dgvSuggestion.CurrentRow.Cells("Collocationid").Value.ToString
             HoldingID = objAcqSrl.checkRepeatBibIDHolding(BIBID, LocationID)
@@ -590,6 +590,12 @@ Partial Public Class UcManageMember
             REGID = dgvSuggestion.CurrentRow.Cells("ColREGID").Value.ToString
             Load_Detail()
         Catch ex As Exception
+            BIBID = ""
+            LocationID = ""
+            HoldingID = ""
+            ACQITEMID = ""
+            ACQBIBID = ""
+            REGID = ""
 
         End Try
     End Sub
