@@ -66,6 +66,11 @@ Partial Public Class UcManageRegister
             ' Both branches append the same all-entry row, so the list always ends with it. With
             ' no rows from the query, it is the only choice.
             If dt Is Nothing OrElse dt.Rows.Count = 0 Then
+                If dt Is Nothing Then
+                    dt = New DataTable
+                    dt.Columns.Add("PATRONID")
+                    dt.Columns.Add("USERSUGGEST")
+                End If
                 Dim dr As DataRow = dt.NewRow
                 dr("PATRONID") = "9999"
                 dr("USERSUGGEST") = MessageLanguage.getMessage(Me.GetType, "[ทั้งหมด]")
@@ -110,6 +115,11 @@ Partial Public Class UcManageRegister
             strSQL = objPolicy.QuerySuggestCycle
             _dt = ObjDB.GetRows(strSQL)
             If _dt Is Nothing OrElse _dt.Rows.Count = 0 Then
+                If _dt Is Nothing Then
+                    _dt = New DataTable
+                    _dt.Columns.Add("CYCID")
+                    _dt.Columns.Add("CYCDESC")
+                End If
                 Dim row As DataRow = _dt.NewRow
                 row("CYCID") = "9999"
                 row("CYCDESC") = MessageLanguage.getMessage(Me.GetType, "[ทั้งหมด]")
@@ -142,6 +152,11 @@ Partial Public Class UcManageRegister
             Dim dt As New DataTable
             dt = objAcqSrl.QueryBudgetSearch(status)
             If dt Is Nothing OrElse dt.Rows.Count = 0 Then
+                If dt Is Nothing Then
+                    dt = New DataTable
+                    dt.Columns.Add("UPID")
+                    dt.Columns.Add("UNITNAME")
+                End If
                 Dim dr As DataRow = dt.NewRow
                 dr("UPID") = "9999"
                 dr("UNITNAME") = MessageLanguage.getMessage(Me.GetType, "[ทั้งหมด]")
