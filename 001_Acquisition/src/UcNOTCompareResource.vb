@@ -78,8 +78,9 @@ Public Class UcNOTCompareResource
             Dim AcqItemIDs As New ArrayList
             ItemIDList = ""
             Dim BibDT As New DataTable
-            For Each BIBID As String In BIBIDList
-                BibDT = objQuotation.QueryBIBnITEMQuotation(_QTID, BIBID.ToString)
+            For Each gridRow As DataGridViewRow In dgvCompareResource.Rows
+                If Not CBool(gridRow.Cells(0).Value) OrElse gridRow.Cells("Colacqbibid").Value.ToString = "" Then Continue For
+                BibDT = objQuotation.QueryBIBnITEMQuotation(gridRow.Cells("Colqtid").Value.ToString, gridRow.Cells("Colacqbibid").Value.ToString)
                 For i = 0 To BibDT.Rows.Count - 1
                     AcqItemIDs.Add(BibDT.Rows(i).Item("acqitemid").ToString)
                 Next
@@ -87,6 +88,7 @@ Public Class UcNOTCompareResource
             For Each row As String In AcqItemIDs
                 ItemIDList += row.ToString + ","
             Next
+            If ItemIDList = "" Then Exit Sub
             ItemIDList = Mid(ItemIDList, 1, Len(ItemIDList) - 1)
             Dim dlg As New DlgNotAcq(ItemIDList, DlgNotAcq.sgType.additem)
             If dlg.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -130,16 +132,20 @@ Public Class UcNOTCompareResource
 
             ItemIDList = ""
             Dim AcqItemIDs As New ArrayList
+            Dim ItemQTIDs As New ArrayList
             Dim BibDT As New DataTable
-            For Each BIBID As String In BIBIDList
-                BibDT = objQuotation.QueryBIBnITEMQuotation(_QTID, BIBID.ToString)
+            For Each gridRow As DataGridViewRow In dgvCompareResource.Rows
+                If Not CBool(gridRow.Cells(0).Value) OrElse gridRow.Cells("Colacqbibid").Value.ToString = "" Then Continue For
+                BibDT = objQuotation.QueryBIBnITEMQuotation(gridRow.Cells("Colqtid").Value.ToString, gridRow.Cells("Colacqbibid").Value.ToString)
                 For i = 0 To BibDT.Rows.Count - 1
                     AcqItemIDs.Add(BibDT.Rows(i).Item("acqitemid").ToString)
+                    ItemQTIDs.Add(gridRow.Cells("Colqtid").Value.ToString)
                 Next
             Next
             For Each row As String In AcqItemIDs
                 ItemIDList += row.ToString + ","
             Next
+            If ItemIDList = "" Then Exit Sub
             ItemIDList = Mid(ItemIDList, 1, Len(ItemIDList) - 1)
             If objQuotation.Gen_QTID() = "" Then Exit Sub
 
@@ -148,12 +154,14 @@ Public Class UcNOTCompareResource
             Dim dlg As New FrmContactVendor(ItemIDList, AcqItemIDs, FrmContactVendor.QTMode.expand)
             If dlg.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Try
-                    strSQL = "update lib_acqquotationlist set"
-                    strSQL += " qtflag=2"
-                    strSQL += " where qtid=" & _QTID
-                    strSQL += " and acqitemid in (" & ItemIDList & ")"
                     Dim db As New BelsaVik.Database.DbExecute
-                    db.Execute(strSQL)
+                    For k = 0 To AcqItemIDs.Count - 1
+                        strSQL = "update lib_acqquotationlist set"
+                        strSQL += " qtflag=2"
+                        strSQL += " where qtid=" & ItemQTIDs(k).ToString
+                        strSQL += " and acqitemid in (" & AcqItemIDs(k).ToString & ")"
+                        db.Execute(strSQL)
+                    Next
 
                 Catch ex As Exception
                     MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 3, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
