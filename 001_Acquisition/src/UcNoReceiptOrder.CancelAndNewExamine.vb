@@ -180,6 +180,8 @@ Partial Public Class UcNoReceiptOrder
         Dim arrDate() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" ")
         Dim filename As String = ""
         Dim langcode As String = "tha"
+        Dim committed As Boolean = False
+        Dim bibList As New ArrayList
 
         Dim db As New BelsaVik.Database.DbExecute()
         Dim cnn As New OracleConnection
@@ -209,6 +211,7 @@ Partial Public Class UcNoReceiptOrder
                             End If
                             dr.Close()
                             dbc.Parameters.Clear()
+                            If filename <> "" AndAlso Not bibList.Contains(filename) Then bibList.Add(filename)
                             Dim dtrow() As DataRow
                             Dim tempdt As New DataTable
                             Dim arrayList As New ArrayList
@@ -310,7 +313,7 @@ Partial Public Class UcNoReceiptOrder
                                     objResource.UpdateAcqItemStatusWithComm(sAcqItem.ToString, Resource.ResourceStatus.ACQ_EXAMINE_CANCEL, dbc)
 
                                     'Add ITEM
-                                    strSQL = "SELECT MAX(ACQITEMID) as acqitemid FROM LIB_ACQITEM"
+                                    strSQL = "SELECT lib_acqitem_seq.currval as acqitemid FROM dual"
                                     dbc.CommandText = strSQL
                                     dr = dbc.ExecuteReader
                                     If dr.HasRows Then
@@ -379,10 +382,12 @@ Partial Public Class UcNoReceiptOrder
                         End If
                     Next
                     dbtran.Commit()
+                    committed = True
                     .CloseConn(cnn)
-                    ' filename holds the bibid of the last checked row, so only that bibid is
-                    ' indexed here.
-                    objItem.Add_Index(filename)
+                    ' Every bibid of the checked rows is indexed here.
+                    For Each bib As String In bibList
+                        objItem.Add_Index(bib)
+                    Next
 
                     If recoverList.Count Then
                         acqitemRecover = ""
@@ -396,9 +401,9 @@ Partial Public Class UcNoReceiptOrder
 
                     Return True
                 Catch ex As Exception
-                    dbtran.Rollback()
+                    If Not committed Then dbtran.Rollback()
                     MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 11, 1) + ControlChars.CrLf + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                    Return False
+                    Return committed
                 Finally
                     .CloseConn(cnn)
                 End Try
