@@ -163,10 +163,10 @@ Partial Public Class UcNoReceiptOrder
                 txtINVCode.Text = ""
                 txtPath.Text = ""
                 txtReceiptNo.Text = ""
-            End If
-            ''หักงบ
-            Dim dlgCut As New DlgBudgetDetailForCut(GetCutDetail, cutID, sumAdd)
-            If dlgCut.ShowDialog = Windows.Forms.DialogResult.OK Then
+                ''หักงบ
+                Dim dlgCut As New DlgBudgetDetailForCut(GetCutDetail, cutID, sumAdd)
+                If dlgCut.ShowDialog = Windows.Forms.DialogResult.OK Then
+                End If
             End If
         End If
     End Sub
