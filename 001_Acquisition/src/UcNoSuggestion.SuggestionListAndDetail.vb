@@ -108,7 +108,7 @@ Partial Public Class UcNoSuggestion
                 txtPage.Enabled = True
             Else
                 txtPage.Text = CStr(pageNo + 1)
-                txtPage.Enabled = True
+                txtPage.Enabled = False
             End If
 
             ' First and Prev are disabled on page index 0, which keeps btnPrev from taking pageNo
