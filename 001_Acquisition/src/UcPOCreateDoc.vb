@@ -243,6 +243,7 @@ Public Class UcPOCreateDoc
                 rc = 0
                 grbResource.Text = MessageLanguage.getMessage(Me.GetType(), "รายการทรัพยากรในใบสั่งซื้อ ({0})", rc)
                 dgvResource.Rows.Clear()
+                txtTotal.Text = total.ToString("#,##0.00")
             Else
                 dgvResource.Rows.Clear()
                 With ResourceDT
@@ -313,9 +314,9 @@ Public Class UcPOCreateDoc
             For Each item As String In ACQITEMAPVList
                 ItemIDList &= item.ToString & ","
             Next
-            ' This strips the trailing comma, for example "11,12," becomes "11,12". It needs at
-            ' least one id: with none collected the length is -1 and Mid throws.
-            ItemIDList = Mid(ItemIDList, 1, Len(ItemIDList) - 1)
+            ' This strips the trailing comma, for example "11,12," becomes "11,12". With no id
+            ' collected the list stays empty.
+            If Len(ItemIDList) > 0 Then ItemIDList = Mid(ItemIDList, 1, Len(ItemIDList) - 1)
         End If
     End Sub
     ''' <summary>
@@ -370,12 +371,13 @@ Public Class UcPOCreateDoc
                 objResource.UpdateAcqItemStatusWithComm(ItemIDList, 13, cmd)
 
                 Dim reader As OracleDataReader
-                ' The highest ORDERID is read back on the same transaction, so it includes the row
-                ' inserted above. _ORDERID then drives the order-item inserts, the print flag and
-                ' the report.
-                strSQL = "select max(ORDERID) as ORDERID from lib_acqorder"
+                ' The ORDERID of the row inserted above is read back on the same transaction.
+                ' _ORDERID then drives the order-item inserts, the print flag and the report.
+                strSQL = "select ORDERID from lib_acqorder where ORDERID=:porderid"
                 cmd.CommandText = strSQL
+                cmd.Parameters.Add("porderid", porderid)
                 reader = cmd.ExecuteReader()
+                cmd.Parameters.Clear()
                 If reader.HasRows Then
                     reader.Read()
                     _ORDERID = reader("ORDERID").ToString()
@@ -432,7 +434,7 @@ Public Class UcPOCreateDoc
     End Sub
     Private Sub btnCreatePO_Click(sender As Object, e As EventArgs) Handles btnCreatePO.Click
         Select_ACQITEMIDList()
-        If List.Count = 0 Then
+        If List.Count = 0 OrElse ACQITEMAPVList.Count = 0 Then
             MessageBox.Show(MessageLanguage.getMessage(Me.GetType(), "เลือกรายการที่ต้องการจัดทำใบสั่งซื้อ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
             Me.Cursor = Cursors.Default
             Return
