@@ -301,7 +301,7 @@ Partial Public Class UcQuotationResource
                 txtPage.Enabled = True
             Else
                 txtPage.Text = pageNo + 1
-                txtPage.Enabled = True
+                txtPage.Enabled = False
             End If
             If pageNo = 0 Then
                 btnFirst.Enabled = False
