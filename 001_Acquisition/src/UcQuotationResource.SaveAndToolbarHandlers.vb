@@ -262,7 +262,7 @@ Partial Public Class UcQuotationResource
                     MessageBox.Show(BelsaVik.MessageLanguage.getMessage(Me.GetType, "บันทึกข้อมูลเรียบร้อยแล้ว"), "", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                     editmode = False
                     ClearControl(GlobalVar.EditMode.View)
-                    Query_AcqItem("2", "", 0, "", "9999", "9999", "9999", "9999", "", "", "9999")
+                    Query_AcqItem("4", "", 0, "", "9999", "9999", "9999", "9999", "", "", "9999")
                     Load_ACQITEM(0)
                 End If
                 Me.Cursor = Cursors.Default
@@ -357,10 +357,11 @@ Partial Public Class UcQuotationResource
                         dr("repeatnote").ToString,
                         dr("usersuggest").ToString)
         Next
-        Dim dlg As New FrmExportItem(dt)
-        If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
+        Using dlg As New FrmExportItem(dt)
+            If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
-        End If
+            End If
+        End Using
         Me.Cursor = Cursors.Default
     End Sub
 
