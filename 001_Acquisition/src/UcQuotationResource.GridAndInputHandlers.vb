@@ -261,7 +261,10 @@ Partial Public Class UcQuotationResource
                 Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
                 ' The page box is 1-based and Load_ACQITEM takes a 0-based index, so typing 3
                 ' loads index 2.
-                Call Me.Load_ACQITEM(CType(Me.txtPage.Text, Integer) - 1)
+                Dim page As Integer
+                If Integer.TryParse(Me.txtPage.Text, page) Then
+                    Call Me.Load_ACQITEM(page - 1)
+                End If
                 Me.Cursor = System.Windows.Forms.Cursors.Default
             Case Else
 
@@ -301,10 +304,10 @@ Partial Public Class UcQuotationResource
             Select Case Me.cmbMatType.SelectedValue.ToString
                 Case "1" ' Book
                     Try
+                        pnlDetail.Controls.Clear()
                         If objBook IsNot Nothing Then
                             ' The panel's controls are cleared before the old instance is
                             ' disposed, so the panel no longer holds a disposed control.
-                            pnlDetail.Controls.Clear()
                             objBook.Dispose()
                         End If
                         objBook = New UcBook("view")
@@ -319,8 +322,8 @@ Partial Public Class UcQuotationResource
                     End Try
                 Case "4" ' Map
                     Try
+                        pnlDetail.Controls.Clear()
                         If objMap IsNot Nothing Then
-                            pnlDetail.Controls.Clear()
                             objMap.Dispose()
                         End If
                         objMap = New UcMap("view")
@@ -333,8 +336,8 @@ Partial Public Class UcQuotationResource
                 ' These four types share the computer-file detail panel.
                 Case "3", "5", "6", "7"
                     Try
+                        pnlDetail.Controls.Clear()
                         If objComputer IsNot Nothing Then
-                            pnlDetail.Controls.Clear()
                             objComputer.Dispose()
                         End If
                         objComputer = New UcComputerFile("view")
