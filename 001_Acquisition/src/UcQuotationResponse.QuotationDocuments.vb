@@ -218,8 +218,8 @@ Partial Public Class UcQuotationResponse
             ' VCOUNT is added after the fetch so each row can carry its vendor count for Load_Doc.
             Docdt.Columns.Add("VCOUNT", GetType(System.Int32))
             If Docdt Is Nothing OrElse Docdt.Rows.Count = 0 Then
+                rowCount = 0
             Else
-                ' rowCount is set only when rows come back.
                 rowCount = Docdt.Rows.Count
                 For i1 As Integer = 0 To Docdt.Rows.Count - 1 Step 1
                     ' CountVendor overwrites strSQL. That is harmless here because the main query
@@ -250,7 +250,7 @@ Partial Public Class UcQuotationResponse
             strSQL &= " AND S.QTFLAG     =0"
             strSQL &= " AND S.QTID       ='" & qtid & "'"
             strSQL &= " AND Q.QTENDDATE >='" & BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True) & "'"
-            strSQL &= " ORDER BY Q.QTID"
+            strSQL &= " ORDER BY COUNT(S.VDID)"
 
             Dim db As New DbExecute
             Dim strC As String = db.GetResult(strSQL)
@@ -331,10 +331,11 @@ Partial Public Class UcQuotationResponse
 
             Dim db = New DbExecute
             Docdt = db.GetRows(strSQL)
-            ' The column is added before the empty check. An empty result still gets VCOUNT, but
-            ' rowCount is not updated.
+            ' The column is added before the empty check. An empty result still gets VCOUNT, and
+            ' rowCount is reset to 0.
             Docdt.Columns.Add("VCOUNT", GetType(System.Int32))
             If Docdt Is Nothing OrElse Docdt.Rows.Count = 0 Then
+                rowCount = 0
             Else
                 rowCount = Docdt.Rows.Count
                 For i1 As Integer = 0 To Docdt.Rows.Count - 1 Step 1
