@@ -201,7 +201,8 @@ Partial Public Class UcQuotationResponse
         Select Case e.KeyCode
             Case Keys.Enter
                 Me.Cursor = Cursors.WaitCursor
-                Query_QuotationDocument2(True)
+                isSaved = rdbREC.Checked
+                Query_QuotationDocument2(isSaved)
                 Load_Doc(0)
                 Me.Cursor = Cursors.Default
         End Select
@@ -230,6 +231,10 @@ Partial Public Class UcQuotationResponse
                 txtNetPrice.Text = objClass.ReTextToInsert(txtNetPrice.Text)
                 If IsNumeric(txtNetPrice.Text) Then
                     txtNetPrice.Text = CDbl(txtNetPrice.Text).ToString("#,##0.00")
+                    If Not IsNumeric(Replace(txtPrice.Text, ",", "")) Then
+                        txtDiscount.Clear()
+                        Exit Sub
+                    End If
                     Dim tempdis As String
                     tempdis = ((CDbl(Replace(txtPrice.Text, ",", "")) - CDbl(Replace(txtNetPrice.Text, ",", ""))) / CDbl(Replace(txtPrice.Text, ",", "")) * 100).ToString("###0.00")
                     txtDiscount.Text = tempdis.ToString
