@@ -72,6 +72,11 @@ Partial Public Class UcResourceNoACQ
             dt = objPolicy.QueryBudgetSearch("", "")
             Dim dr As DataRow
             If dt Is Nothing OrElse dt.Rows.Count = 0 Then
+                If dt Is Nothing Then
+                    dt = New DataTable
+                    dt.Columns.Add("UPID")
+                    dt.Columns.Add("UNITNAME")
+                End If
                 dr = dt.NewRow()
                 dr.Item("UPID") = "9999"
                 dr.Item("UNITNAME") = BelsaVik.MessageLanguage.getMessage(Me.GetType, "[ทั้งหมด]")
