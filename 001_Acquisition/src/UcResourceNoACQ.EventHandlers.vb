@@ -192,6 +192,7 @@ Partial Public Class UcResourceNoACQ
     Private Sub txtPage_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPage.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
+                If txtPage.Text.Trim = "" Then Exit Sub
                 Me.Cursor = Cursors.WaitCursor
                 ' The page box is 1-based, while Load_ACQITEM takes a 0-based index.
                 Load_ACQITEM(CType(txtPage.Text, Integer) - 1)
@@ -237,8 +238,8 @@ Partial Public Class UcResourceNoACQ
 
     ''' <summary>
     ''' Shows a view-mode detail control for the material type: 1 is book, 4 is map, and 3, 5, 6 and
-    ''' 7 are computer file. Each kind keeps its own field. An earlier control of that kind is
-    ''' removed from the panel and disposed before a new one is made. The panel size is taken from
+    ''' 7 are computer file. Each kind keeps its own field. The panel is emptied, and an earlier
+    ''' control of that kind disposed, before a new one is made. The panel size is taken from
     ''' the new control before it is docked to fill. Errors are ignored.
     ''' </summary>
     Private Sub cmbMatType_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbMatType.SelectedValueChanged
@@ -246,8 +247,8 @@ Partial Public Class UcResourceNoACQ
             Select Case cmbMatType.SelectedValue.ToString
                 Case "1"
                     Try
+                        pnlDetail.Controls.Clear()
                         If Not objBook Is Nothing Then
-                            pnlDetail.Controls.Clear()
                             objBook.Dispose()
                         End If
                         objBook = New UcBook("view")
@@ -259,8 +260,8 @@ Partial Public Class UcResourceNoACQ
                     End Try
                 Case "4"
                     Try
+                        pnlDetail.Controls.Clear()
                         If Not objMap Is Nothing Then
-                            pnlDetail.Controls.Clear()
                             objMap.Dispose()
                         End If
                         objMap = New UcMap("view")
@@ -272,8 +273,8 @@ Partial Public Class UcResourceNoACQ
                     End Try
                 Case "3", "5", "6", "7"
                     Try
+                        pnlDetail.Controls.Clear()
                         If Not objComputer Is Nothing Then
-                            pnlDetail.Controls.Clear()
                             objComputer.Dispose()
                         End If
                         objComputer = New UcComputerFile("view")
