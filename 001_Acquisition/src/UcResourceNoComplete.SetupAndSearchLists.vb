@@ -84,6 +84,11 @@ Partial Public Class UcResourceNoComplete
             ' goes at the end of the list, after the real requesters.
             If DTP Is Nothing OrElse DTP.Rows.Count = 0 Then
                 Dim row As DataRow
+                If DTP Is Nothing Then
+                    DTP = New DataTable
+                    DTP.Columns.Add("PATRONID")
+                    DTP.Columns.Add("USERSUGGEST")
+                End If
                 row = DTP.NewRow
                 row.Item("PATRONID") = "9999"
                 row.Item("USERSUGGEST") = MessageLanguage.getMessage(Me.GetType, "[ทั้งหมด]")
@@ -138,6 +143,11 @@ Partial Public Class UcResourceNoComplete
             ' Both branches append the same "9999" row as the "all" choice and select it.
             If DTP Is Nothing OrElse DTP.Rows.Count = 0 Then
                 Dim row As DataRow
+                If DTP Is Nothing Then
+                    DTP = New DataTable
+                    DTP.Columns.Add("PRIOID")
+                    DTP.Columns.Add("PRIONAME")
+                End If
                 row = DTP.NewRow
                 row.Item("PRIOID") = "9999"
                 row.Item("PRIONAME") = MessageLanguage.getMessage(Me.GetType, "[ทั้งหมด]")
@@ -168,6 +178,11 @@ Partial Public Class UcResourceNoComplete
             ' Both branches append the same "9999" row as the "all" choice and select it.
             If DT Is Nothing OrElse DT.Rows.Count = 0 Then
                 Dim row As DataRow
+                If DT Is Nothing Then
+                    DT = New DataTable
+                    DT.Columns.Add("UPID")
+                    DT.Columns.Add("UNITNAME")
+                End If
                 row = DT.NewRow
                 row.Item("UPID") = "9999"
                 row.Item("UNITNAME") = MessageLanguage.getMessage(Me.GetType, "[ทั้งหมด]")
