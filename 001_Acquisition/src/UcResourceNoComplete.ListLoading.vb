@@ -22,6 +22,7 @@ Partial Public Class UcResourceNoComplete
         If f.ShowDialog = Windows.Forms.DialogResult.OK Then
 
         End If
+        f.Dispose()
     End Sub
 
 #Region "Procedure handle user interface for search criteria and detail of rows in datagrid"
@@ -39,10 +40,10 @@ Partial Public Class UcResourceNoComplete
             Select Case cmbMatType.SelectedValue.ToString
                 Case "1" '1 : หนังสือ
                     Try
+                        ' Controls.Clear only removes the old control and does not dispose it,
+                        ' so it is disposed separately, after it is removed.
+                        pnlDetail.Controls.Clear()
                         If objBook IsNot Nothing Then
-                            ' Controls.Clear only removes the old control and does not dispose it,
-                            ' so it is disposed separately, after it is removed.
-                            pnlDetail.Controls.Clear()
                             objBook.Dispose()
                         End If
                         objBook = New UcBook("view")
@@ -56,8 +57,8 @@ Partial Public Class UcResourceNoComplete
                     End Try
                 Case "4" '4 : แผนที่
                     Try
+                        pnlDetail.Controls.Clear()
                         If objMap IsNot Nothing Then
-                            pnlDetail.Controls.Clear()
                             objMap.Dispose()
                         End If
                         objMap = New UcMap("view")
@@ -70,8 +71,8 @@ Partial Public Class UcResourceNoComplete
                 ' All four codes use the same computer-file detail panel.
                 Case "3", "5", "6", "7" '3,5,6,7 : สื่อมัลติมีเดีย, ฐานข้อมูล,วีดีโอ,ซีดีรอม
                     Try
+                        pnlDetail.Controls.Clear()
                         If objComputer IsNot Nothing Then
-                            pnlDetail.Controls.Clear()
                             objComputer.Dispose()
                         End If
                         objComputer = New UcComputerFile("view")
