@@ -144,6 +144,11 @@ Partial Public Class UcThanksResource
 
             strSQL = objVendor.QueryDoner("")
             dt = objDBExecute.GetRows(strSQL)
+            If dt Is Nothing Then
+                dt = New DataTable
+                dt.Columns.Add("VDID", GetType(String))
+                dt.Columns.Add("VDNAME", GetType(String))
+            End If
 
             ' Both branches append the "9999" "all donors" row and select it, so a returned table,
             ' even an empty one, always yields at least that choice.
@@ -182,10 +187,10 @@ Partial Public Class UcThanksResource
 
             ' rowCount is taken before the empty check, and the empty branch sets it to 0 so the
             ' group title shows "(0)" when nothing matches.
-            rowCount = CMPDT.Rows.Count
+            rowCount = If(CMPDT Is Nothing, 0, CMPDT.Rows.Count)
             ' The "repeat" column is added to the table just returned, so each query result gets
             ' it once; adding it twice to the same table would throw a duplicate name error.
-            CMPDT.Columns.Add("repeat", GetType(String))
+            If CMPDT IsNot Nothing Then CMPDT.Columns.Add("repeat", GetType(String))
 
             '--set count data--
             If CMPDT Is Nothing OrElse CMPDT.Rows.Count = 0 Then
