@@ -342,6 +342,7 @@ Partial Public Class UcThanksResource
 
                         If editmode = False Then
                             Try
+                                pnlDetail.Controls.Clear()
                                 If objMedia IsNot Nothing Then
                                     pnlDetail.Controls.Clear()
                                     objMedia.Dispose()
