@@ -244,6 +244,7 @@ Public Class UcVendorStatistic
             If (frm.ShowDialog() = Windows.Forms.DialogResult.OK) Then
             End If
         End With
+        frm.Dispose()
 
         Cursor = Cursors.Default
     End Sub
