@@ -9,7 +9,15 @@ Partial Public Class frmFastAcqNew
         ' "n of total".
         Dim TotalRecord As String = dt.Rows.Count.ToString
         ' Cleared first because DataRowAdd only appends, so reloading without this would duplicate
-        ' rows.
+        ' rows. The per-row bitmaps are released with them; ImgDup and ImgDupWarning are the
+        ' form's own, shared by every row the duplicate check marks, and stay.
+        For Each gridRow As DataGridViewRow In dgvProcurement.Rows
+            If Not gridRow.IsNewRow Then
+                For Each cell As DataGridViewCell In gridRow.Cells
+                    If TypeOf cell.Value Is Image AndAlso cell.Value IsNot ImgDup AndAlso cell.Value IsNot ImgDupWarning Then DirectCast(cell.Value, Image).Dispose()
+                Next
+            End If
+        Next
         dgvProcurement.Rows.Clear()
         ' Flags 0 and 1 both show every row sorted; 2 applies the saved filter. Any other value
         ' leaves the grid empty after the clear above.
@@ -165,7 +173,7 @@ Partial Public Class frmFastAcqNew
             End If
         End If
         If Not (ISNFilter.Length = 0) Then
-            ISNFilter = ISNFilter.Replace("-", "''")
+            ISNFilter = ISNFilter.Replace("'", "''")
             ISNFilter = acqRecord.RepleceForFilter(ISNFilter)
             If FlagAnd = True Then
                 SQLstring += String.Format(" {0} ISBNISSN Like '%{1}%'", OperatorFilter, ISNFilter)
@@ -229,6 +237,7 @@ Partial Public Class frmFastAcqNew
         End If
 
         If Not (LangFilter.Length = 0) Then
+            LangFilter = Replace(LangFilter, "'", "''")
             If FlagAnd = True Then
                 SQLstring += String.Format(" {0} LANGCODE Like '%{1}%'", OperatorFilter, LangFilter)
             Else
@@ -278,6 +287,7 @@ Partial Public Class frmFastAcqNew
             End If
         End If
         If Not (ONumFilter.Length = 0) Then
+            ONumFilter = Replace(ONumFilter, "'", "''")
             If FlagAnd = True Then
                 ' Order numbers match by prefix only, unlike title and author, which match
                 ' anywhere in the text.
@@ -288,6 +298,7 @@ Partial Public Class frmFastAcqNew
             End If
         End If
         If Not (INumFilter.Length = 0) Then
+            INumFilter = Replace(INumFilter, "'", "''")
             If FlagAnd = True Then
                 ' Invoice numbers also match by prefix only.
                 SQLstring += String.Format(" {0} invoicenumber Like '{1}%'", OperatorFilter, INumFilter)
@@ -387,7 +398,7 @@ Partial Public Class frmFastAcqNew
                 .UNITID = row("unitid").ToString
                 .UNITIDNAME = row("UnitName").ToString
                 .NOTE = row("note").ToString
-                .CREATEOFFICERNAME = row("createofficer").ToString
+                .CREATEOFFICER = row("createofficer").ToString
                 .CREATEOFFICERNAME = row("USERNAME").ToString
                 .USERID = row("userid").ToString
                 .USERNAME = row("SuggestName").ToString
