@@ -472,7 +472,6 @@ Partial Public Class frmFastAcqNew
 
                     If sqlTitleACQ.Length <> 0 Then
                         sqlTitleACQ = sqlTitleACQ.ToLower().Trim()
-                        sqlTitleACQ = Replace(sqlTitleACQ, "'", "''")
                         sqlTitleACQ = sqlTitleACQ.Replace("'", "''")
                         sqlTitleACQ = sqlTitleACQ.Replace(" ", "")
                     End If
@@ -504,7 +503,7 @@ Partial Public Class frmFastAcqNew
                     sqlPeplicate = String.Format("ACQRECTYPEID = {0} AND ACQRECID <> {1} AND DUPDATA like '%{2}%' ", row.Cells(RecTypeID.Name).Value, row.Cells(ColACQID.Name).Value, sqlTitleACQ)
                     dv = New DataView(dt, sqlPeplicate, "", DataViewRowState.CurrentRows)
 
-                    If dv.Count = 0 Then
+                    If sqlTitleACQ.Length = 0 OrElse dv.Count = 0 Then
                         row.Cells("ColDuplicateFlagACQ").Value = "0"
                         FlagDupACQCount = False
                     Else
@@ -579,7 +578,7 @@ Partial Public Class frmFastAcqNew
                             messageDupDB = String.Format("ซ๊ำ Bibliographic {0}", DBDupFlagString)
 
                             row.Cells(ColDuplicateDBPic.Name).Value = ImgDupWarning
-                            dgvMessageError.Rows.Add(ImgWarning, row.Cells(ColAcqCode.Name).Value.ToString, messageDupDB, dv.Count)
+                            dgvMessageError.Rows.Add(ImgWarning, row.Cells(ColAcqCode.Name).Value.ToString, messageDupDB, DupDBList.Count)
 
 
                         End If
@@ -597,7 +596,7 @@ Partial Public Class frmFastAcqNew
 
                     ' These lists are reused across rows. Clearing them here keeps one row's
                     ' matches out of the next row's message.
-                    DupDBList.Clear()
+                    If DupDBList IsNot Nothing Then DupDBList.Clear()
                     DBCODE.Clear()
                     ACQID.Clear()
 
@@ -612,7 +611,7 @@ Partial Public Class frmFastAcqNew
                 Return False
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
 
         Return False
@@ -670,7 +669,7 @@ Partial Public Class frmFastAcqNew
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 
