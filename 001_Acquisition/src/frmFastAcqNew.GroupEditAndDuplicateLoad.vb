@@ -456,6 +456,27 @@ Partial Public Class frmFastAcqNew
                     Case "tsbBudget"
                         MessageBox.Show("อัพเดท BudgetUnit ผิดพลาด")
                     Case "tsReject"
+                        For Each barr As String In RejectID
+                            For Each dgr As DataGridViewRow In dgvProcurement.Rows
+                                If dgr.Cells(ColACQID.Name).Value.ToString.Equals(barr) Then
+                                    dgvProcurement.Rows.RemoveAt(dgr.Index)
+                                    Exit For
+                                End If
+                            Next
+                            For Each dr As DataRow In dt.Rows
+                                If dr("ACQRECID").ToString = barr Then
+                                    dr.Delete()
+                                    Exit For
+                                End If
+                            Next
+                            dt.AcceptChanges()
+                            Dim drf As DataRow = CodeDupReport.Rows.Find(barr)
+                            If Not drf Is Nothing Then
+                                drf.Delete()
+                            End If
+                            CodeDupReport.AcceptChanges()
+                            ErrorWarningClick()
+                        Next
                         MessageBox.Show("Reject ผิดพลาด")
                     Case "tsbOrder"
                         MessageBox.Show("Order and Invoice ผิดพลาด")
