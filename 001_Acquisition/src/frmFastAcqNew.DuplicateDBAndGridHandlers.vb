@@ -222,7 +222,7 @@ Partial Public Class frmFastAcqNew
 
         For Each col As String In ColName
             value1 = infoNew(col)
-            If Not infoOld.ContainsValue(value1) Then
+            If value1 <> CStr(infoOld(col)) Then
                 If Not checkstatus Then
                     colupdatetext &= "/"
                     checkstatus = True
@@ -289,6 +289,7 @@ Partial Public Class frmFastAcqNew
             Dim index As Integer = dgvProcurement.CurrentRow.Index
             EditRecord(index)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub tsbHistory_Click(sender As Object, e As System.EventArgs) Handles tsbHistory.Click
@@ -332,6 +333,7 @@ Partial Public Class frmFastAcqNew
             ' Runs whether or not a duplicate was found.
             ErrorWarningClick()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     ''' <summary>
