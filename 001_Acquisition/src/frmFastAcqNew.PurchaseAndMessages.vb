@@ -394,6 +394,7 @@ Partial Public Class frmFastAcqNew
                     For Each dr As DataRow In dt.Rows
                         If dr.Item("ACQRECID").ToString = item Then
                             dr.Delete()
+                            Exit For
                         End If
                     Next
                     ' Commits the deletions so the deleted rows leave dt.Rows.
@@ -401,6 +402,7 @@ Partial Public Class frmFastAcqNew
                     For Each dgvrow As DataGridViewRow In dgvProcurement.Rows
                         If dgvrow.Cells(ColACQID.Name).Value.ToString.Equals(item) Then
                             dgvProcurement.Rows.RemoveAt(dgvrow.Index)
+                            Exit For
                         End If
                     Next
                     ' Rows.Find needs a primary key on CodeDupReport. The key is matched against
@@ -420,7 +422,7 @@ Partial Public Class frmFastAcqNew
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
 
 
