@@ -101,6 +101,8 @@ Partial Public Class frmFastAcqNew
         Try
             strSQL = String.Format("Select LISTCOLUMN From LIB_ACQSHOWCOL Where OFFICERID = {0}", Member.Users.UserID)
             ListColumn = db.GetResult(strSQL)
+            ' An officer with no saved row exports the grid's default column set (SetSHowColumn).
+            If ListColumn = "" Then ListColumn = "/AcqCode/Title/Author/ISN/Quantity/CoverPrice/NetPrice/Unit/Publisher/Expiredate/Note/Year/Edition/"
             ' The list is slash-separated, and empty parts are skipped, so "Prio//Type/" gives
             ' Prio and Type.
             Dim ls As String() = ListColumn.Split("/"c)
