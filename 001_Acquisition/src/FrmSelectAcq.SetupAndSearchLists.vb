@@ -216,6 +216,11 @@ Partial Public Class FrmSelectAcq
             ' Both branches add the "9999" row and bind the combo, so an empty cycle result still
             ' leaves one selectable entry.
             If DT Is Nothing OrElse DT.Rows.Count = 0 Then
+                If DT Is Nothing Then
+                    DT = New DataTable
+                    DT.Columns.Add("CYCID")
+                    DT.Columns.Add("CYCDESC")
+                End If
                 all = DT.NewRow
                 all("CYCID") = "9999"
                 all("CYCDESC") = getMessage("[ทั้งหมด]")
@@ -272,6 +277,11 @@ Partial Public Class FrmSelectAcq
             DT = objPolicy.QueryBudgetSearch("2", "")
             Dim all As DataRow
             If DT Is Nothing OrElse DT.Rows.Count = 0 Then
+                If DT Is Nothing Then
+                    DT = New DataTable
+                    DT.Columns.Add("UPID")
+                    DT.Columns.Add("UNITNAME")
+                End If
                 all = DT.NewRow
                 all("UPID") = "9999"
                 all("UNITNAME") = getMessage("[ทั้งหมด]")
