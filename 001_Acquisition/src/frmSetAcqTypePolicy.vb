@@ -258,6 +258,7 @@ Public Class frmSetAcqTypePolicy
             End If
 
         End If
+        dlgSetTypePolicy.Dispose()
     End Sub
 
     Private Sub tsbNew_Click(sender As Object, e As EventArgs) Handles tsbNew.Click
@@ -266,6 +267,7 @@ Public Class frmSetAcqTypePolicy
         dlgSetTypePolicy.titleName("เพิ่มประเภทนโยบาย")
         dlgSetTypePolicy.flagtpye.Text = flagbt.ToString()
         dlgSetTypePolicy.ShowDialog()
+        dlgSetTypePolicy.Dispose()
         ' The grid is reloaded whatever the dialog returns. Editing reloads only on OK.
         Refreshfrm()
     End Sub
