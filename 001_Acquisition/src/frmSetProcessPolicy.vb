@@ -54,11 +54,14 @@ Public Class frmSetProcessPolicy
 
     Private Sub GetProcess()
         Dim errormsg As String = ""
-        _dtOrg = acqRecord.GetProcessAll
+        Dim dtLoaded As DataTable = acqRecord.GetProcessAll
         errormsg = acqRecord.GETError
         ' On an error the grids keep their previous contents.
         If errormsg Is Nothing Then
+            _dtOrg = dtLoaded
             Loadtodgv()
+        Else
+            MessageBox.Show(errormsg)
         End If
     End Sub
 
@@ -360,7 +363,7 @@ Public Class frmSetProcessPolicy
 
 
         Try
-            btMoveUpA.Enabled = False
+            btMoveDownA.Enabled = False
             Dim ProcessID1, Prio1 As Integer
             Dim ProcessID2, Prio2 As Integer
 
@@ -387,7 +390,7 @@ Public Class frmSetProcessPolicy
         Catch ex As Exception
             MessageBox.Show(getMessage("ไม่สามารถเลื่อนลงได้"), "", MessageBoxButtons.OK, MessageBoxIcon.Stop)
         Finally
-            btMoveUpA.Enabled = True
+            btMoveDownA.Enabled = True
         End Try
     End Sub
 #End Region
@@ -400,6 +403,7 @@ Public Class frmSetProcessPolicy
         If formDialog.DialogResult = Windows.Forms.DialogResult.OK Then
             GetProcess()
         End If
+        formDialog.Dispose()
     End Sub
 
     Private Sub btAddA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btAddA.Click
@@ -414,6 +418,7 @@ Public Class frmSetProcessPolicy
             ' renumbered.
             ReOrderID()
         End If
+        formDialog.Dispose()
     End Sub
 
     Private Sub btDeleteNA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btDeleteNA.Click
