@@ -10,9 +10,9 @@ Public Class frmTransac
             gbxFilter.Enabled = True
         Else
             gbxFilter.Enabled = False
-            GetTransaction("Load")
             UnitID = Nothing
             BudgetID = Nothing
+            GetTransaction("Load")
             lbBudgetUnit.Text = ""
         End If
     End Sub
@@ -41,6 +41,7 @@ Public Class frmTransac
                 Case "Search"
                     If BudgetID Is Nothing And UnitID Is Nothing Then
                         MessageBox.Show("กรุณากำหนด BudgetUnit")
+                        Return False
                     End If
                     ' Both dates are sent as eight digits, year first, in the yyyyMMdd pattern.
                     _dtTran = acqRecord.GetTransaction(UnitID, BudgetID, dtpFrom.Value.ToString("yyyyMMdd"), dtpTo.Value.ToString("yyyyMMdd"))
@@ -82,7 +83,8 @@ Public Class frmTransac
             Else
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+            Return False
         End Try
 
         Return True
@@ -106,5 +108,6 @@ Public Class frmTransac
             End If
         Else
         End If
+        DA.Dispose()
     End Sub
 End Class
