@@ -66,6 +66,11 @@ Partial Public Class UcWaitExtend
             ' offer only values that occur among the listed items.
             dt = objAcqSrl.QueryPatronSearch(status)
             If dt Is Nothing OrElse dt.Rows.Count = 0 Then
+                If dt Is Nothing Then
+                    dt = New DataTable
+                    dt.Columns.Add("PATRONID", GetType(String))
+                    dt.Columns.Add("USERSUGGEST", GetType(String))
+                End If
                 Dim row As DataRow
                 row = dt.NewRow
                 row("PATRONID") = "9999"
@@ -105,6 +110,11 @@ Partial Public Class UcWaitExtend
             strSQL = objPolicy.QuerySuggestCycle
             dt = db.GetRows(strSQL)
             If dt Is Nothing OrElse dt.Rows.Count = 0 Then
+                If dt Is Nothing Then
+                    dt = New DataTable
+                    dt.Columns.Add("CYCID", GetType(String))
+                    dt.Columns.Add("CYCDESC", GetType(String))
+                End If
                 row = dt.NewRow
                 row("CYCID") = "9999"
                 row("CYCDESC") = MessageLanguage.getMessage(Me.GetType, "[ทั้งหมด]")
@@ -139,6 +149,11 @@ Partial Public Class UcWaitExtend
             dt = objAcqSrl.QueryBudgetSearch(status)
 
             If dt Is Nothing OrElse dt.Rows.Count = 0 Then
+                If dt Is Nothing Then
+                    dt = New DataTable
+                    dt.Columns.Add("UPID", GetType(String))
+                    dt.Columns.Add("UNITNAME", GetType(String))
+                End If
                 Dim row As DataRow
                 row = dt.NewRow
                 row("UPID") = "9999"
