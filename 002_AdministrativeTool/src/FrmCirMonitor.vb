@@ -67,7 +67,7 @@ Public NotInheritable Class FrmCirMonitor
         'Return ds(VtcZoneName), ds(VtcZoneId), db(LocationName), db(LocationID)
         Dim ds As DataSet = vtcservice.getZoneClient("-1")
         If (ds IsNot Nothing) AndAlso (ds.Tables.Count > 0) Then
-            dtZone = (From o As DataRow In ds.Tables(0) Order By (o("vtczonename").ToString.ToLower)).CopyToDataTable()
+            dtZone = If(ds.Tables(0).Rows.Count = 0, ds.Tables(0).Clone(), (From o As DataRow In ds.Tables(0) Order By (o("vtczonename").ToString.ToLower)).CopyToDataTable())
             Dim row As DataRow = dtZone.NewRow
             row("vtczoneid") = "-1"
             row("vtczonename") = "ทั้งหมด"
@@ -174,7 +174,7 @@ Public NotInheritable Class FrmCirMonitor
 
         ' The key is the end of the queried window. The value is Nothing when the service returned
         ' no rows, which empties the grid.
-        Dim result As KeyValuePair(Of Date, DataTable) = e.Result
+        Dim result As KeyValuePair(Of Date, DataTable) = If(e.Error Is Nothing, CType(e.Result, KeyValuePair(Of Date, DataTable)), New KeyValuePair(Of Date, DataTable)(Now, Nothing))
         BindingSource1.DataSource = result.Value
         ' Mono's grid reads a binding source's new list only when it is bound again.
         dgvLoc.DataSource = Nothing : dgvLoc.DataSource = BindingSource1
@@ -256,7 +256,7 @@ Public NotInheritable Class FrmCirMonitor
         
         If IsDisposed Then Return
 
-        Dim result As KeyValuePair(Of Date, DataTable) = e.Result
+        Dim result As KeyValuePair(Of Date, DataTable) = If(e.Error Is Nothing, CType(e.Result, KeyValuePair(Of Date, DataTable)), New KeyValuePair(Of Date, DataTable)(Now, Nothing))
         BindingSource2.DataSource = result.Value
         ' Mono's grid reads a binding source's new list only when it is bound again.
         dgvZone.DataSource = Nothing : dgvZone.DataSource = BindingSource2
@@ -355,7 +355,7 @@ Public NotInheritable Class FrmCirMonitor
         
         If IsDisposed Then Return
 
-        Dim result As KeyValuePair(Of Date, DataTable) = e.Result
+        Dim result As KeyValuePair(Of Date, DataTable) = If(e.Error Is Nothing, CType(e.Result, KeyValuePair(Of Date, DataTable)), New KeyValuePair(Of Date, DataTable)(Now, Nothing))
         BindingSource3.DataSource = result.Value
         ' Mono's grid reads a binding source's new list only when it is bound again.
         dgvClient.DataSource = Nothing : dgvClient.DataSource = BindingSource3
