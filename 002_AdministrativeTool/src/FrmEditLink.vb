@@ -1,5 +1,6 @@
 Imports BelsaVik
 Imports System.Net
+Imports System.Threading.Tasks
 
 Public NotInheritable Class FrmEditLink
     Inherits _inheritForm
@@ -15,9 +16,9 @@ Public NotInheritable Class FrmEditLink
     Public Sub New(alldata As String, link As String)
         ' This call is required by the designer.
         InitializeComponent()
-        ' Every occurrence of link becomes a placeholder plus a space, e.g. "see x now" with link
-        ' "x" gives "see {0}  now".
-        dataFormat = alldata.Replace(link, "{0} ")
+        ' Every occurrence of link becomes a placeholder and other braces are doubled, e.g. "see x now" with link
+        ' "x" gives "see {0} now".
+        dataFormat = alldata.Replace("{", "{{").Replace("}", "}}").Replace(link.Replace("{", "{{").Replace("}", "}}"), "{0}")
         txtUrl.Text = link
         ' Add any initialization after the InitializeComponent() call.
     End Sub
@@ -49,7 +50,8 @@ Public NotInheritable Class FrmEditLink
             End If
             Return True
         Catch ex As Exception
-            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "00", formID, 1, "1") + vbNewLine + link + vbNewLine + getMessage("ไม่สามารถใช้งานได้"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            ' The check runs off the UI thread (see btnSave_Click), so the message is shown on it.
+            Me.Invoke(Sub() MessageBox.Show(Me, String.Format("{0}.{1}.{2}.{3}", "00", formID, 1, "1") + vbNewLine + link + vbNewLine + getMessage("ไม่สามารถใช้งานได้"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation))
         End Try
         Return False
     End Function
@@ -62,9 +64,14 @@ Public NotInheritable Class FrmEditLink
 
 #Region "Event"
 
-    Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
-        If validateLink(txtUrl.Text.Trim) Then
-            setData(txtUrl.Text.Trim)
+    Private Async Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
+        Dim link As String = txtUrl.Text.Trim
+        btnSave.Enabled = False
+        Dim valid As Boolean = Await Task.Run(Function() validateLink(link))
+        If Me.IsDisposed Then Return
+        btnSave.Enabled = True
+        If valid Then
+            setData(link)
             Me.DialogResult = Windows.Forms.DialogResult.OK
         End If
     End Sub
