@@ -212,7 +212,10 @@ Public NotInheritable Class FrmExportMarc
         Dim baseAddress As Integer = 0
 
         ' The leader row is only used to build the leader, and the loop below skips it.
-        leader = query.FirstOrDefault(Function(o) o("tagid").ToString = "000")("data").ToString
+        Dim leaderRow = query.FirstOrDefault(Function(o) o("tagid").ToString = "000")
+        ' A record without a leader row cannot be built, so nothing is returned for it.
+        If leaderRow Is Nothing Then Return ""
+        leader = leaderRow("data").ToString
 
 
         For Each row In query
@@ -401,30 +404,30 @@ Public NotInheritable Class FrmExportMarc
                     Case rdbSpecific.Checked
                         If txtSBib.Text.Trim = "" Then
                             errText = "โปรดระบุหมายเลขระเบียน"
-                        ElseIf Not Regex.IsMatch(txtSBib.Text.Trim, "(^" & linecode & "[0-9]{8})|(^[0-9]{1,8}$)") Then
+                        ElseIf Not Regex.IsMatch(txtSBib.Text.Trim, "(^" & linecode & "[0-9]{8}$)|(^[0-9]{1,8}$)") Then
                             errText = "หมายเลขระเบียนรูปแบบไม่ถูกต้อง"
                         End If
                     Case rdbLess.Checked
                         If txtLBib.Text.Trim = "" Then
                             errText = "โปรดระบุหมายเลขระเบียน"
-                        ElseIf Not Regex.IsMatch(txtLBib.Text.Trim, "(^" & linecode & "[0-9]{8})|(^[0-9]{1,8}$)") Then
+                        ElseIf Not Regex.IsMatch(txtLBib.Text.Trim, "(^" & linecode & "[0-9]{8}$)|(^[0-9]{1,8}$)") Then
                             errText = "หมายเลขระเบียนรูปแบบไม่ถูกต้อง"
                         End If
                     Case rdbMore.Checked
                         If txtMBib.Text.Trim = "" Then
                             errText = "โปรดระบุหมายเลขระเบียน"
-                        ElseIf Not Regex.IsMatch(txtMBib.Text.Trim, "(^" & linecode & "[0-9]{8})|(^[0-9]{1,8}$)") Then
+                        ElseIf Not Regex.IsMatch(txtMBib.Text.Trim, "(^" & linecode & "[0-9]{8}$)|(^[0-9]{1,8}$)") Then
                             errText = "หมายเลขระเบียนรูปแบบไม่ถูกต้อง"
                         End If
                     Case rdbPeriod.Checked
                         If txtBib1.Text.Trim = "" Then
                             errText = "โปรดระบุหมายเลขระเบียนเริ่มต้น"
-                        ElseIf Not Regex.IsMatch(txtBib1.Text.Trim, "(^" & linecode & "[0-9]{8})|(^[0-9]{1,8}$)") Then
+                        ElseIf Not Regex.IsMatch(txtBib1.Text.Trim, "(^" & linecode & "[0-9]{8}$)|(^[0-9]{1,8}$)") Then
                             errText = "หมายเลขระเบียนเริ่มต้นรูปแบบไม่ถูกต้อง"
                         End If
                         If txtBib2.Text.Trim = "" Then
                             errText = "โปรดระบุหมายเลขระเบียนสิ้นสุด"
-                        ElseIf Not Regex.IsMatch(txtBib2.Text.Trim, "(^" & linecode & "[0-9]{8})|(^[0-9]{1,8}$)") Then
+                        ElseIf Not Regex.IsMatch(txtBib2.Text.Trim, "(^" & linecode & "[0-9]{8}$)|(^[0-9]{1,8}$)") Then
                             errText = "หมายเลขระเบียนสิ้นสุดรูปแบบไม่ถูกต้อง"
                         End If
                 End Select
@@ -607,6 +610,7 @@ Public NotInheritable Class FrmExportMarc
             End If
             Dim fs As New FileStream(exportpath, FileMode.Create, FileAccess.Write, FileShare.Read)
             Dim fw As New StreamWriter(fs, System.Text.Encoding.UTF8)
+            Try
 
             Dim total As String = allRecordID.Count.ToString("#,##0")
             Dim loop1 As Integer = 0, strLine As String = ""
@@ -620,7 +624,7 @@ Public NotInheritable Class FrmExportMarc
                     Exit For
                 End If
                 'create MARC record
-                Select Case allRecordID(loop1 - 1)(0)
+                Select Case Char.ToLower(allRecordID(loop1 - 1)(0))
                     Case "b"c
                         cmd = brecord.getMarcRecord(allRecordID(loop1 - 1).ToLower)
                     Case "h"c
@@ -633,7 +637,7 @@ Public NotInheritable Class FrmExportMarc
                 dba1.Fill(dt1)
                 ' Line breaks are removed so each record takes exactly one line of the file.
                 strLine = dataTable2Marc(dt1).Replace(vbLf, "").Replace(vbCr, "")
-                fw.WriteLine(strLine)
+                If strLine <> "" Then fw.WriteLine(strLine)
 
                 'write/export to file
                 If perfile > 0 Then
@@ -658,9 +662,11 @@ Public NotInheritable Class FrmExportMarc
             ' After the loop ends normally, loop1 is Count + 1. After Exit For, loop1 is the
             ' record not yet written. Either way, loop1 - 1 is the number exported.
             bgwExport.ReportProgress(1, String.Format("{0} / {1}", (loop1 - 1).ToString("#,##0"), total))
+            Finally
             fw.Close()
             fs.Close()
             Odb.CloseConn(Nothing)
+            End Try
         End If
     End Sub
 
@@ -673,6 +679,8 @@ Public NotInheritable Class FrmExportMarc
         ' another run.
         If e.Cancelled Then
             MessageBox.Show("การส่งออกถูกยกเลิก", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        ElseIf e.Error IsNot Nothing Then
+            MessageBox.Show(e.Error.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else
             MessageBox.Show("ส่งออกเรียบร้อยแล้ว", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
@@ -696,6 +704,7 @@ Public NotInheritable Class FrmExportMarc
 
     Private Sub btnRefresh_Click(sender As Object, e As EventArgs) Handles btnRefresh.Click
         dtReview = getReviewfile()
+        If dtReview IsNot Nothing Then cmbReview.DataSource = dtReview
     End Sub
 
     Private Sub TabControl1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles TabControl1.SelectedIndexChanged
