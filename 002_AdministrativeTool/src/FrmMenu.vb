@@ -92,7 +92,7 @@ Public NotInheritable Class FrmMenu : Implements ItfMenu
     Private Sub treMenu_NodeMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeNodeMouseClickEventArgs) Handles treMenu.NodeMouseClick
         ' Only leaf nodes open windows. A parent such as nodeEditList just groups the record-type
         ' nodes and does nothing when clicked.
-        If e.Node.Nodes.Count > 0 Then Exit Sub
+        If e.Node Is Nothing OrElse e.Node.Nodes.Count > 0 Then Exit Sub
         ' Designer names are mixed case (nodeServer, nodeclient), so the name is lowered to match
         ' the lowercase cases below.
         Select Case e.Node.Name.ToLower
