@@ -22,7 +22,7 @@ Public Class FrmSelectLocation
     Public Sub load_combo()
         ' Removes only the first row with locationid '99', and removes it from the caller's own
         ' table, because dtlocation holds the same reference.
-        Dim rows() As DataRow = dtlocation.Select("locationid = '99'")
+        Dim rows() As DataRow = If(IsNothing(dtlocation), New DataRow() {}, dtlocation.Select("locationid = '99'"))
         If rows.Count > 0 Then
             dtlocation.Rows.Remove(rows(0))
         End If
@@ -42,6 +42,7 @@ Public Class FrmSelectLocation
 
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
+        If IsNothing(cboLocation.SelectedValue) Then Exit Sub
         selectlocation = cboLocation.SelectedValue.ToString
         Me.DialogResult = Windows.Forms.DialogResult.OK
 
