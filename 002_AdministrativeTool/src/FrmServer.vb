@@ -15,7 +15,7 @@ Public NotInheritable Class FrmServer
 		InitializeComponent()
         setUrlPath()
         ' Needs picPath set by setUrlPath first.
-        wbsMonitor.Url = New Uri(picPath)
+        If picPath <> "" Then wbsMonitor.Url = New Uri(picPath)
 	End Sub
 
     Private Sub setUrlPath()
@@ -27,7 +27,7 @@ Public NotInheritable Class FrmServer
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "00", formID, 1, "1") + vbNewLine + DB.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Else
             picPath = result.Split("|"c)(0)
-            dwnPath = result.Split("|"c)(1)
+            If result.Contains("|") Then dwnPath = result.Split("|"c)(1)
         End If
     End Sub
 
