@@ -90,7 +90,10 @@ Public NotInheritable Class FrmUserLock
                 Catch ex As Exception
                     MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", formID, 2, "2") & Chr(13) & Chr(10) & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
-                    tran.Rollback()
+                    Try
+                        tran.Rollback()
+                    Catch rollbackEx As Exception
+                    End Try
                     exec.CloseConn(Nothing)
                     state = False
                 End Try
