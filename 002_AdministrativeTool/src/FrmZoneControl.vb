@@ -69,6 +69,8 @@ Public NotInheritable Class FrmZoneControl
 
         Dim arrDefault As New List(Of String)
         Dim arrInuse As New List(Of String)
+        Dim arrDefaultID As New List(Of String)
+        Dim arrInuseID As New List(Of String)
 
         ' ตรวจสอบห้ามลบ
         For Each dk In zids
@@ -77,6 +79,7 @@ Public NotInheritable Class FrmZoneControl
             ' already loaded in dtZone, not from the database.
             If dtZone.AsEnumerable.Any(Function(r) r("vtccheckdel").ToString = "0" AndAlso r("vtczoneid").ToString = d.Key) Then
                 arrDefault.Add(d.Value)
+                arrDefaultID.Add(d.Key)
             Else
                 ' Counts active virtual clients in this zone whose client's latest lib_useronline
                 ' row has no logoff date, meaning the machine is still online.
@@ -90,6 +93,7 @@ Public NotInheritable Class FrmZoneControl
                 check = db.ExecuteScalar(query, New SQLParam(":vtczoneid", d.Key))
                 If check > 0 Then
                     arrInuse.Add(d.Value)
+                    arrInuseID.Add(d.Key)
                 End If
             End If
         Next
@@ -110,15 +114,14 @@ Public NotInheritable Class FrmZoneControl
             MessageBox.Show(msg, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
             ' ตัดรายการออกจากชุดลบ
-            For Each dv In arrDefault
+            For Each dv In arrDefaultID
                 Dim v = dv
-                ' Entries are matched by zone name, not id, so every selected zone that shares a
-                ' blocked name also leaves the set.
-                zids.RemoveAll(Function(o) o.Value = v)
+                ' Entries are matched by zone id, so only the blocked zones leave the set.
+                zids.RemoveAll(Function(o) o.Key = v)
             Next
-            For Each dv In arrInuse
+            For Each dv In arrInuseID
                 Dim v = dv
-                zids.RemoveAll(Function(o) o.Value = v)
+                zids.RemoveAll(Function(o) o.Key = v)
             Next
         End If
 
@@ -199,7 +202,7 @@ Public NotInheritable Class FrmZoneControl
 
     Private Sub dgvZone_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvZone.CellClick
         ' RowIndex -1 is the header row, which includes the checkbox header cell.
-        If e.RowIndex = -1 Then Exit Sub
+        If e.RowIndex = -1 OrElse e.ColumnIndex = -1 Then Exit Sub
 
         Dim row As DataGridViewRow = dgvZone.Rows(e.RowIndex)
         Select Case dgvZone.Columns(e.ColumnIndex).Name
