@@ -88,6 +88,7 @@ Public Class FrmClient
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "00", FormID, 2, "1") + vbNewLine + error_msg, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Return Nothing
             End If
+            dt = New DataTable
         End If
         dgvClient.Rows.Clear()
         ' Over 3000 rows, answering Yes returns Nothing, leaving the grid cleared and the labels
