@@ -46,9 +46,9 @@ Public Class AuthFrmAddTag
     End Sub
 
     Private Sub TxtTag_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtTag.TextChanged
-        ' OK is re-enabled on every edit, so a code rejected earlier does not leave the button
-        ' disabled after it is corrected.
-        btnOK.Enabled = True
+        ' OK is re-enabled on every edit that gives a full three-character code, so a code rejected
+        ' earlier does not leave the button disabled after it is corrected.
+        btnOK.Enabled = (Len(TxtTag.Text) = 3)
         ' The lookup runs only once the code is exactly three characters, which TxtTag's MaxLength
         ' also caps, so partial codes never reach the database.
         If Len(TxtTag.Text) = 3 Then
@@ -80,10 +80,11 @@ Public Class AuthFrmAddTag
                     ' "450" ("50" = "50") but not "451".
                     If AuthorityTag.Substring(1).ToString <> TxtTag.Text.Substring(1).ToString Then
                         MessageBox.Show(getMessage("เขตข้อมูลไม่สอดคล้องกับประเภทที่กำหนด"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        btnOK.Enabled = False
                         Exit Sub
                     End If
                 Case "915"
-                    ReturnRow.Rows.Add(TxtTag.Text, CmbInd1.Text, CmbInd2.Text, TxtData.Text)
+                    ReturnRow.Rows.Add(TxtTag.Text, CmbInd1.Text, CmbInd2.Text, TxtData.Text, RepeatableFlag)
                     Me.DialogResult = DialogResult.OK
                     Me.Close()
                 Case Else
