@@ -155,7 +155,7 @@ Public Class AuthFrmBibliographicControl
                 strSQL = "select BIBID as CONTROLID, BIBTITLE as CONTROLTITLE"
                 strSQL += " from VIEW_LINKBIB "
                 If AuthorityTypeID = "4" Then
-                    strSQL += " where AUTHID in (" & ListSubdivision & ")"
+                    strSQL += " where AUTHID in (" & If(ListSubdivision = "", "NULL", ListSubdivision) & ")"
                 Else
                     strSQL += " where AUTHID = '" & Replace(auth_id, "'", "''") & "'"
                 End If
@@ -169,15 +169,18 @@ Public Class AuthFrmBibliographicControl
                 End If
                 Da = New Oracle.ManagedDataAccess.Client.OracleDataAdapter(strSQL, Conn)
                 Dim Ds1290 As New DataSet
-                Da.Fill(Ds1290, "ListBib")
-                Conn.Close()
+                Try
+                    Da.Fill(Ds1290, "ListBib")
+                Finally
+                    Conn.Close()
+                End Try
                 dt = Ds1290.Tables("ListBib")
             Case "article"
                 Me.Text = "รายการระเบียนบทความวารสารที่ถูกควบคุม"
                 strSQL = "select a.JMARCID as CONTROLID, a.TITLE as CONTROLTITLE"
                 strSQL += " from LIB_SRLJFILTER a, VIEW_LINKJN b"
                 If AuthorityTypeID = "4" Then
-                    strSQL += " where b.AUTHID in (" & ListSubdivision & ")"
+                    strSQL += " where b.AUTHID in (" & If(ListSubdivision = "", "NULL", ListSubdivision) & ")"
                 Else
                     strSQL += " where b.AUTHID = '" & Replace(auth_id, "'", "''") & "'"
                 End If
@@ -202,6 +205,9 @@ Public Class AuthFrmBibliographicControl
     End Sub
     Private Sub dgvLinkBIB_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvLinkBIB.CellClick
         ' Cell 0 holds CONTROLID, which is the BIBID, JMARCID or AUTHID, depending on RecordFlag.
+        If dgvLinkBIB.CurrentRow Is Nothing OrElse dgvLinkBIB.CurrentRow.Cells(0).Value Is Nothing Then
+            Exit Sub
+        End If
         Dim rec_id As String = dgvLinkBIB.CurrentRow.Cells(0).Value.ToString
         DT_Header = New DataTable("DT_Header")
         DT_Header.Columns.Add("HeaderTextTh", GetType(String))
