@@ -462,7 +462,7 @@ Public Class AuthFrmGBProcess
 
                     End If
                 Catch ex As Exception
-
+                    list_process = False
                 End Try
 
                 ' CountProcessBib is a form field and is never reset, so when this runs once per
@@ -474,8 +474,7 @@ Public Class AuthFrmGBProcess
 
             Next
 
-            ' Clears the overall flag only when a write failed. Read errors are swallowed and do
-            ' not affect it.
+            ' Clears the overall flag when a read or a write failed.
             If Not list_process Then AllGlobalUpdateComplete = 0
 
         End If
@@ -623,7 +622,7 @@ Public Class AuthFrmGBProcess
 
                     End If
                 Catch ex As Exception
-
+                    list_process = False
                 End Try
 
                 CountProcessArticle += 1
@@ -639,8 +638,8 @@ Public Class AuthFrmGBProcess
     End Sub
 
     ''' <summary>
-    ''' Returns 1 when every found record was written and 0 if any write failed. Only the subfield
-    ''' text changes; indicators keep their stored values.
+    ''' Returns 1 when every found record was written and 0 if any read or write failed. Only the
+    ''' subfield text changes; indicators keep their stored values.
     ''' </summary>
     Function GlobalUpdateBib1() As Integer
         Dim c As Integer = 0
@@ -718,7 +717,7 @@ Public Class AuthFrmGBProcess
                 End If
 
             Catch ex As Exception
-
+                listprocess = False
             End Try
 
             c += 1
@@ -903,6 +902,10 @@ Public Class AuthFrmGBProcess
     Private Sub AuthFrmGBProcess_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         GlobalUpdate()
         Me.Close()
+    End Sub
+
+    Private Sub AuthFrmGBProcess_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        Conn.Dispose()
     End Sub
 
 End Class
