@@ -14,11 +14,11 @@ Public Class AuthFrmHistory
 
         Dim _DbExecute As New BelsaVik.Database.DbExecute
 
-        sql = "Select a.HISDATE as dateact, a.HISNOTE, a.HISTIME as timeact, b.authactdetail, nvl(c.fnamethai||' '||c.lnamethai, a.officerid) username "
-        ' Inner joins drop history rows whose officer has no member record.
-        sql &= "from LIB_AUTHACTION b, LIB_AUTHHISTORY a ,lib_ptmember c, lib_ptofficer d  "
+        sql = "Select a.HISDATE as dateact, a.HISNOTE, a.HISTIME as timeact, b.authactdetail, nvl2(c.memberid, c.fnamethai||' '||c.lnamethai, a.officerid) username "
+        ' Outer joins keep history rows whose officer has no member record; they show the officer id.
+        sql &= "from LIB_AUTHACTION b join LIB_AUTHHISTORY a on a.authactid=b.authactid left join lib_ptofficer d on a.officerid = d.officerid left join lib_ptmember c on d.memberid = c.memberid  "
         ' Doubling each single quote keeps the id inside the quoted literal.
-        sql &= "where a.authactid=b.authactid and a.authid= '" & Replace(auth_id, "'", "''") & "' and a.officerid = d.officerid and d.memberid = c.memberid  "
+        sql &= "where a.authid= '" & Replace(auth_id, "'", "''") & "'  "
 
 
         dt = _DbExecute.GetRows(sql)
@@ -47,18 +47,19 @@ Public Class AuthFrmHistory
 
     Private Sub dgvBibHistory_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvBibHistory.CellClick
         Dim tmp As String
-        Dim col_index As Integer = dgvBibHistory.CurrentCell.ColumnIndex
+        Dim col_index As Integer = e.ColumnIndex
         ' Indexes follow the designer column order: 4 is the hidden note flag, 5 the icon, 6 the
         ' hidden note text. Reordering the columns breaks this.
-        If col_index <> 5 Then : Return : End If
-        If dgvBibHistory.CurrentRow.Cells(4).Value.ToString() = "1" Then
-            tmp = dgvBibHistory.CurrentRow.Cells(6).Value.ToString()
+        If col_index <> 5 OrElse e.RowIndex < 0 Then : Return : End If
+        If dgvBibHistory.Rows(e.RowIndex).Cells(4).Value.ToString() = "1" Then
+            tmp = dgvBibHistory.Rows(e.RowIndex).Cells(6).Value.ToString()
 
-            Dim ff As DiglogHistoryDesc = New DiglogHistoryDesc(tmp)
+            Using ff As DiglogHistoryDesc = New DiglogHistoryDesc(tmp)
 
-            If ff.ShowDialog() = DialogResult.OK Then
+                If ff.ShowDialog() = DialogResult.OK Then
 
-            End If
+                End If
+            End Using
         End If
     End Sub
 
