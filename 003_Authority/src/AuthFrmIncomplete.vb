@@ -64,6 +64,7 @@ Public Class AuthFrmIncomplete
         strSQL &= " from LIB_AUTHMAIN a, LIB_AUTHTYPE b"
         ' Single quotes are doubled so the type id from the hidden incompTypeID column stays
         ' inside the SQL string literal.
+        If dbvIncompleteType.CurrentRow Is Nothing Then Exit Sub
         strSQL &= " where a.typeid = '" & dbvIncompleteType.CurrentRow.Cells("incompTypeID").Value.ToString.Replace("'", "''") & "'"
         strSQL &= " and authstatus = '1'"
         strSQL &= " and a.TYPEID = b.TYPEID"
@@ -137,7 +138,7 @@ Public Class AuthFrmIncomplete
     End Sub
     Private Sub dgvSearchAuth_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSearchAuth.CellClick
 
-        Dim cindex As Integer = dgvSearchAuth.CurrentCell.ColumnIndex
+        Dim cindex As Integer = If(e.RowIndex < 0, -1, e.ColumnIndex)
         Select Case cindex
             ' Index 11 is ColAuthEdit's position in the designer's column order, counting from 0.
             ' Adding, removing or reordering columns in dgvSearchAuth moves the edit icon away
