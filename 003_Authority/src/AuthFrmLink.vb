@@ -201,8 +201,8 @@ Public Class AuthFrmLink
 
     Private Sub Convert_Content()
         txtSearchAuth.Text = Trim(txtSearchAuth.Text)
-        ' Exit Sub leaves only this method. Search_Auth and tsbNewCate_Click still go on to query
-        ' after the warning.
+        ' Exit Sub leaves only this method. Search_Auth still goes on to query after the
+        ' warning.
         If txtSearchAuth.Text = "" Then
             MessageBox.Show(Alert_FillKeyword, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
@@ -481,9 +481,9 @@ Public Class AuthFrmLink
                 End If
 
                 If dgvSearchAuth.CurrentRow.Cells.Item("ColSeeStatus").Value.ToString = "1" Then
-                    strSQL = "select a.AUTHID, a.AUTHVIEWCATALOG as SEARCHRESULT, a.AUTHVIEWOPAC , a.AUTHVIEWINDEX, a.AUTHTAG, b.TYPENAMETHAI as TYPENAME, a.AUTHSTATUS, a.SEEALSOSTATUS, a.SEESTATUS, a.SEEID"
+                    strSQL = "select a.AUTHID, a.AUTHVIEWCATALOG as SEARCHRESULT, a.AUTHVIEWCATALOG, a.AUTHVIEWOPAC , a.AUTHVIEWINDEX, a.AUTHTAG, b.TYPENAMETHAI as TYPENAME, a.AUTHSTATUS, a.SEEALSOSTATUS, a.SEESTATUS, a.SEEID"
                     strSQL &= " from LIB_AUTHMAIN a, LIB_AUTHTYPE b"
-                    strSQL &= " where a.AUTHID = '" & SqlText(dgvSearchAuth.CurrentRow.Cells.Item("ColAuthID").Value.ToString) & "' "
+                    strSQL &= " where a.AUTHID = '" & SqlText(dgvSearchAuth.CurrentRow.Cells.Item("ColSeeID").Value.ToString) & "' "
                     strSQL &= " and a.TYPEID = b.TYPEID"
                     strSQL &= " order by AUTHVIEWOPAC ASC"
 
@@ -537,9 +537,11 @@ Public Class AuthFrmLink
                         End Select
                     Next
                 End If
-                ' Only the link text is cleared. ColSeeStatus and ColSeeAlsoStatus keep their
-                ' values, and the checks above read those, not this cell.
+                ' The link text is cleared, and so are ColSeeStatus and ColSeeAlsoStatus, which
+                ' the checks above read, so a second click adds nothing.
                 dgvSearchAuth.CurrentRow.Cells.Item(6).Value = ""
+                dgvSearchAuth.CurrentRow.Cells.Item("ColSeeStatus").Value = ""
+                dgvSearchAuth.CurrentRow.Cells.Item("ColSeeAlsoStatus").Value = ""
 
             Case 12
                 Dim fmain As FrmWorksheet = New FrmWorksheet("edit", dgvSearchAuth.CurrentRow.Cells.Item("ColAuthID").Value.ToString, False)
@@ -588,6 +590,7 @@ Public Class AuthFrmLink
         dgvSearchAuth.Rows.Clear()
 
         Call Convert_Content()
+        If txtSearchAuth.Text = "" Then Exit Sub
         strSQL = Gen_Search_SQL_Exactly()
         Dim db As DbExecute = New DbExecute
         dt = db.GetRows(strSQL)
