@@ -186,6 +186,8 @@ Public Class AuthFrmLinkTag
     ''' its link table.
     ''' </summary>
     Private Sub dgvLinkArticleTag_Click(sender As Object, e As EventArgs) Handles dgvLinkArticleTag.Click
+        Dim pt As System.Drawing.Point = dgvLinkArticleTag.PointToClient(Control.MousePosition)
+        If dgvLinkArticleTag.CurrentCell Is Nothing OrElse dgvLinkArticleTag.HitTest(pt.X, pt.Y).Type <> DataGridViewHitTestType.Cell Then Exit Sub
         Select Case dgvLinkArticleTag.CurrentCell.ColumnIndex
             Case 0
                 If dgvLinkArticleTag.CurrentRow.Cells(0).Value Then
