@@ -41,7 +41,7 @@ Public Class AuthFrmManage008
         End Get
         Set(ByVal value As String)
             _ldr = value
-            ' This rebuilds both tables from TagContent and adds a further set of rows to grdData.
+            ' This rebuilds both tables from TagContent and replaces the rows in grdData.
             setTag008()
         End Set
     End Property
@@ -271,8 +271,10 @@ Public Class AuthFrmManage008
         ' Values are given in the designer's column order: num, character, descript, data,
         ' realdata. The flag column is left empty.
         Dim index As Integer = 1
+        grdData.Rows.Clear()
         For Each dataRow As DataRow In dt_008.Rows
             grdData.Rows.Add(New Object() {index.ToString, dataRow("character").ToString, dataRow("descript").ToString, dataRow("data").ToString, dataRow("realdata").ToString})
+            index += 1
         Next
         Paint()
     End Sub
