@@ -105,6 +105,8 @@ Public Class AuthFrmManage4xx
 
             End Select
 
+        ElseIf dt.Rows.Count = 1 AndAlso See_Exists(dt.Rows(0)("authid").ToString) Then
+            ' The heading is already in the list, so it is not added again.
         ElseIf dt.Rows.Count = 1 Then
             ' A seestatus of "1" means the match is already an unused heading. It can be reused
             ' only while it is not linked to any record through seeid.
@@ -185,8 +187,10 @@ Public Class AuthFrmManage4xx
             Case 5
                 ' Deletion only marks and hides the row. The row stays in the grid, and OK skips
                 ' it.
-                grdSee.CurrentRow.Cells("DelStatus").Value = "1"
-                Show_Del()
+                If e.RowIndex >= 0 Then
+                    grdSee.Rows(e.RowIndex).Cells("DelStatus").Value = "1"
+                    Show_Del()
+                End If
         End Select
 
     End Sub
@@ -200,6 +204,15 @@ Public Class AuthFrmManage4xx
         Next
 
     End Sub
+
+    Private Function See_Exists(ByVal seeId As String) As Boolean
+        For Each dr As DataGridViewRow In grdSee.Rows
+            If Convert.ToString(dr.Cells.Item("SeeID").Value) = seeId AndAlso Convert.ToString(dr.Cells.Item("DelStatus").Value) <> "1" Then
+                Return True
+            End If
+        Next
+        Return False
+    End Function
 
     Private Sub txtAddSee_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtAddSee.KeyDown
         If e.KeyCode = Keys.Enter Then
