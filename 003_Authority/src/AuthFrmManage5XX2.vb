@@ -47,12 +47,12 @@ Public Class AuthFrmManage5XX2
         ' at all, leaves it as related.
         For Each dr As DataRow In dt_crossref.Rows
             ' Piece 0 is the text before the first subfield code, so the loop below starts at 1.
-            ' Every later piece must hold at least two characters, or Substring throws.
+            ' A later piece may hold fewer than two characters, so Mid takes only what is there.
             str_data = dr.Item(3).ToString.Split(SubfieldCode)
             ' This is reset for every row so one row's relation never carries over to the next.
             word_relation = "related"
             For i As Integer = 1 To str_data.Length - 1
-                rel = str_data(i).Substring(0, 2)
+                rel = Mid(str_data(i), 1, 2)
                 ' Only the first two characters of each piece are compared. If a row carries both
                 ' codes, the last one found decides its grid.
                 Select Case rel
@@ -277,7 +277,7 @@ Public Class AuthFrmManage5XX2
                     dgvBroader.Rows.RemoveAt(dgvBroader.CurrentRow.Index)
             End Select
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Dim CurrentProcess As String = "Broader"
@@ -338,12 +338,13 @@ Public Class AuthFrmManage5XX2
                     dgvNarrower.Rows.RemoveAt(dgvNarrower.CurrentRow.Index)
             End Select
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
 
     Private Sub dgvRelated_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvRelated.CellClick
+        If e.RowIndex < 0 Then Exit Sub
         CurrentProcess = "Related"
         Try
             ' This handler reads the column from the event args, while the other two grids read it
@@ -381,7 +382,7 @@ Public Class AuthFrmManage5XX2
                     dgvRelated.Rows.RemoveAt(dgvRelated.CurrentRow.Index)
             End Select
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
