@@ -10,7 +10,7 @@ Public Class AuthFrmManageIndicator
     Dim Flag As String = "insert"
 
     'Status From Adding A New Indicator Not To Reload When Closing Adding A New Indicator Request
-    Dim ReturnIndc As Boolean = True
+    Dim ReturnIndc As Boolean = False
     Public ReadOnly Property ReturnStatus() As Boolean
         Get
             Return ReturnIndc
