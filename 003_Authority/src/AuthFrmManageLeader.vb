@@ -136,6 +136,7 @@ Public Class AuthFrmManageLeader
         For Each dr As DataRow In dt_Leader.Rows
             ' The flag value is not passed, so the grid's flag column stays empty.
             grdData.Rows.Add(i.ToString, dr("character").ToString, dr("descript").ToString, dr("data").ToString, dr("realdata").ToString)
+            i += 1
         Next
         Paint()
     End Sub
