@@ -114,6 +114,7 @@ Public Class AuthFrmMangeLinkLang
     End Sub
 
     Private Sub grdLinkLang_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles grdLinkLang.CellClick
+        If e.RowIndex < 0 Then Exit Sub
         Select Case e.ColumnIndex
             ' The language column opens a menu of the languages flagged for authority use. The
             ' chosen name and its code are written back in mnuInd_ItemClicked.
