@@ -339,9 +339,11 @@ Public Class AuthFrmMergeRec
                     HAuthID = HAuthID & ",'" & Replace(Rows("authid").ToString, "'", "''") & "'"
                 Next
                 If HAuthID.Length > 0 Then
-                    ' ListSubdivision is a form field. It is set only when rows were found, so
-                    ' otherwise it keeps the list from an earlier call.
+                    ' ListSubdivision is a form field. When no rows were found it holds NULL,
+                    ' which matches no authid.
                     ListSubdivision = HAuthID.Substring(1).ToString
+                Else
+                    ListSubdivision = "NULL"
                 End If
                 strSQL = "select sum(controlcount) as controlcount " & _
                                              " from v_authbibcontrol"
@@ -424,7 +426,7 @@ Public Class AuthFrmMergeRec
             dtbUpdateList.Columns.Add("AUTHVIEWINDC1", GetType(String))
             dtbUpdateList.Columns.Add("AUTHVIEWINDC2", GetType(String))
             For Each row As DataRow In dtbT.Rows
-                dtbUpdateList.Rows.Add(row("AUTHID").ToString, row("AUTHVIEWCATALOG").ToString.Replace("'", "''").ToString, row("AUTHVIEWOPAC").ToString.Replace("'", "''").ToString, row("AUTHVIEWINDEX").ToString.Replace("'", "''").ToString, row("AUTHINDC1").ToString, row("AUTHINDC2").ToString)
+                dtbUpdateList.Rows.Add(row("AUTHID").ToString, row("AUTHVIEWCATALOG").ToString, row("AUTHVIEWOPAC").ToString, row("AUTHVIEWINDEX").ToString, row("AUTHINDC1").ToString, row("AUTHINDC2").ToString)
             Next
             ' Every row in the list is merged, checked or not; the checkbox only drives "Delete
             ' checked".
@@ -606,7 +608,7 @@ Public Class AuthFrmMergeRec
             dtbUpdateList.Columns.Add("AUTHVIEWINDC1", GetType(String))
             dtbUpdateList.Columns.Add("AUTHVIEWINDC2", GetType(String))
             For Each row As DataRow In dtbT.Rows
-                dtbUpdateList.Rows.Add(row("AUTHID").ToString, row("AUTHVIEWCATALOG").ToString.Replace("'", "''").ToString, row("AUTHVIEWOPAC").ToString.Replace("'", "''").ToString, row("AUTHVIEWINDEX").ToString.Replace("'", "''").ToString, row("AUTHINDC1").ToString, row("AUTHINDC2").ToString)
+                dtbUpdateList.Rows.Add(row("AUTHID").ToString, row("AUTHVIEWCATALOG").ToString, row("AUTHVIEWOPAC").ToString, row("AUTHVIEWINDEX").ToString, row("AUTHINDC1").ToString, row("AUTHINDC2").ToString)
             Next
             Dim checkHsts As Boolean = False
             For Each rowm As DataGridViewRow In dgvShowSimilarity.Rows
@@ -831,8 +833,8 @@ Public Class AuthFrmMergeRec
         If blnIndexApp Then
             EA = New EndpointAddress(strAddressApp)
             myWebRequest = System.Net.WebRequest.Create(EA.ToString)
-            ' GetResponse throws if the request fails, and nothing here catches it. An unreachable
-            ' service therefore raises out of GlobalUpdateBib after its rows are already updated.
+            ' GetResponse throws if the request fails. GlobalUpdateBib catches it, so the updated
+            ' rows stay queued in lib_bibindex.
             myWebResponse = myWebRequest.GetResponse()
             myWebResponse.Close()
             myWebRequest = Nothing
@@ -977,6 +979,8 @@ Public Class AuthFrmMergeRec
                     If Conn.State = ConnectionState.Closed Then
                         Conn.Open()
                     End If
+                    Cmd = New OracleCommand(strSQL, Conn)
+                    Cmd.ExecuteNonQuery()
                     Conn.Close()
                 End If
                 strDataBeforeID = "1"
@@ -1002,7 +1006,10 @@ Public Class AuthFrmMergeRec
         Next
 
         ' 2021 May 16
-        saveIndex()
+        Try
+            saveIndex()
+        Catch ex As Exception
+        End Try
 
         If Not blnComplete Then
             intCheckOverQuota = 0
