@@ -154,7 +154,10 @@ Public Class AuthFrmOpenMARC
 
                     Case "w"
                         ' Only the first character of the $w data is kept, lower-cased.
-                        str_subw = str_subw & Subfield_code & subfield_name & group(i).ToString.Substring(1, 1).ToLower.ToString
+                        Try
+                            str_subw = str_subw & Subfield_code & subfield_name & group(i).ToString.Substring(1, 1).ToLower.ToString
+                        Catch ex As Exception
+                        End Try
 
                     Case Else
                         Try
@@ -305,6 +308,7 @@ Public Class AuthFrmOpenMARC
             ' otherwise.
             Dim str_reader As New IO.StreamReader(file)
             Dim alltext As String = str_reader.ReadToEnd
+            str_reader.Close()
 
             Temp_Import_File_MARC = alltext.Split(Chr(&H1D))
 
@@ -519,6 +523,7 @@ Public Class AuthFrmOpenMARC
 
         ' The ID comes from the hidden List_AuthID column, which LoadFile, Search and
         ' btnShowAll_Click fill from AUTHID.
+        If dgvAuthority.CurrentRow Is Nothing Then Return
         Dim authid As String = dgvAuthority.CurrentRow.Cells("List_AuthID").Value.ToString
         Process_Auth_ID = authid
 
