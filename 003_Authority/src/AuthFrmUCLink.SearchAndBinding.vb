@@ -91,6 +91,15 @@ Partial Public NotInheritable Class AuthFrmUCLink
                         seeid1 = dt2.Rows(0).Item("AUTHID").ToString
                         authindc1 = dt2.Rows(0).Item("AUTHINDC1").ToString
                         authindc2 = dt2.Rows(0).Item("AUTHINDC2").ToString
+                    Else
+                        viewcatalog = dr("AUTHVIEWCATALOG").ToString
+                        viewopac = dr("authviewopac").ToString
+                        authIdValue = dr("AUTHID").ToString
+                        seecat = dr("AUTHVIEWCATALOG").ToString
+                        seeopac = dr("authviewopac").ToString
+                        seeid1 = dr("AUTHID").ToString
+                        authindc1 = dr("AUTHINDC1").ToString
+                        authindc2 = dr("AUTHINDC2").ToString
                     End If
                 Else
                     viewcatalog = dr("AUTHVIEWCATALOG").ToString
@@ -420,7 +429,9 @@ Partial Public NotInheritable Class AuthFrmUCLink
         ' The column count is taken from the first SHELFROW group. For example, 12 shelves with 4
         ' in the first row give 3 rows. Rows are then looked up as SHELFROW 1 to total_row, so
         ' shelf rows must be numbered from 1.
-        total_row = dt.Rows.Count / case_col
+        If case_col > 0 Then
+            total_row = dt.Rows.Count / case_col
+        End If
         For r As Integer = 1 To total_row
             dt_case.Rows.Add()
             data = dt.Select("SHELFROW='" & r & "'")
