@@ -183,12 +183,13 @@ Partial Public NotInheritable Class AuthFrmUCLink
                 If Oda.HasRows Then
                     Oda.Read()
                     str_main_merge_id = Oda.Item("authid").ToString
-                    Oda.Close()
                 End If
+                Oda.Close()
 
             Catch ex As Exception
 
             End Try
+            db.CloseConn(Conn)
         End If
 
         Return str_main_merge_id
