@@ -15,8 +15,9 @@ Partial Public NotInheritable Class AuthFrmUCLink : Inherits BelsaVik._inheritFo
         ' leaves it empty rather than showing stale rows.
         dgvSearchAuth.Rows.Clear()
         ' Rewrites txtSearchAuth in place. On empty text it only shows a warning and returns, so
-        ' the search below still runs.
+        ' the add stops here.
         Convert_Content()
+        If txtSearchAuth.Text = "" Then Exit Sub
         ' Only "local" and "UCTAL" are handled. Any other SourceFlag value, including an unset
         ' one, does nothing.
         Select Case SourceFlag
@@ -104,7 +105,12 @@ Partial Public NotInheritable Class AuthFrmUCLink : Inherits BelsaVik._inheritFo
                         StrWrapper = FCGN.Check_Format(txtSearchAuth.Text)
                         txtSearchAuth.Text = StrWrapper
                     Case "$", "|", "\", "^"
-                        ' The text must have at least three characters here, or Substring throws.
+                        ' Text shorter than three characters holds no heading, so it is cleared with a warning.
+                        If txtSearchAuth.Text.Length < 3 Then
+                            MessageBox.Show("กรุณากรอกคำค้น", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                            txtSearchAuth.Text = ""
+                            Exit Sub
+                        End If
                         ' For example, "$ahistory" becomes SubfieldCode & "aHistory".
                         StrWrapperResult = CStr(txtSearchAuth.Text.Substring(2, 1).ToUpper & txtSearchAuth.Text.Substring(3).ToString())
                         StrWrapper = SubfieldCode & CStr(txtSearchAuth.Text.Substring(1, 1).ToString() & StrWrapperResult)
