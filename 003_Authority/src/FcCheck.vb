@@ -101,9 +101,9 @@ Public Class FcCheck
     table.Columns.Add("authstatus", GetType(String))
 
     strSQL = "select authid, authviewcatalog, authviewopac, authstatus from LIB_AUTHMAIN"
-    ' Here the value is only trimmed and quote-doubled, not lower-cased or stripped of spaces. It
-    ' must already be in that form to match the normalized column.
-    strSQL &= " where replace(lower(authviewcatalog),' ','') = '" & Trim(auth_catalog.Replace("'", "''")) & "' "
+    ' Here the value is lower-cased, stripped of spaces and quote-doubled so it matches the
+    ' normalized column.
+    strSQL &= " where replace(lower(authviewcatalog),' ','') = '" & EscapeSql(auth_catalog.Replace(" ", "").ToLower) & "' "
     strSQL &= " and authid <> '" & EscapeSql(auth_id) & "' and typeid = '" & EscapeSql(auth_type) & "'"
     strSQL &= " and authtag = '" & EscapeSql(auth_tag) & "'"
     ' Only rows with status 1 or 2 are returned.
