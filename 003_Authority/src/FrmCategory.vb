@@ -83,6 +83,10 @@ Public Class FrmCategory
         lblSubCateName.Text = ""
         lblCateName1.Text = ""
         lblSubCateName1.Text = ""
+        CategoryID = ""
+        CategoryName = ""
+        SubCategoryID = ""
+        subCategoryName = ""
         strSQL = "select CATEID, CATENAMETHAI, CATENAMEENG"
         strSQL &= " from LIB_AUTHCATEGORY"
         ' Only categories with CATESTATUS '1' are listed. The subcategory and heading queries
