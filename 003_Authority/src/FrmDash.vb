@@ -67,13 +67,13 @@ Public NotInheritable Class FrmDash
                     int = dr.Item("count").ToString
                     ' The third value goes into the hidden incompTypeID column, which both queries
                     ' read back.
-                    dbvIncompleteType.Rows.Add(dr.Item("typenameeng").ToString, int.ToString("###,###"), dr.Item("typeid").ToString)
+                    dbvIncompleteType.Rows.Add(dr.Item("typenameeng").ToString, int.ToString("#,##0"), dr.Item("typeid").ToString)
                 Next
 
             Case "th"
                 For Each dr As DataRow In dt.Rows
                     int = dr.Item("count").ToString
-                    dbvIncompleteType.Rows.Add(dr.Item("typenamethai").ToString, int.ToString("###,###"), dr.Item("typeid").ToString)
+                    dbvIncompleteType.Rows.Add(dr.Item("typenamethai").ToString, int.ToString("#,##0"), dr.Item("typeid").ToString)
                 Next
         End Select
 
@@ -179,7 +179,7 @@ Public NotInheritable Class FrmDash
         ' Set before ShowSelectType so its guard lets the first page load.
         StartShowRecord = True
         tslResult.Text = "ผลการสืบค้น: " & RowCount.ToString("###,###") & "รายการ"
-        tslKeyword.Text = tslKeyword.Text & dbvIncompleteType.CurrentRow.Cells("incompRec").Value.ToString
+        tslKeyword.Text = getMessage("สืบค้น") & ": " & dbvIncompleteType.CurrentRow.Cells("incompRec").Value.ToString
 
         ShowSelectType()
     End Sub
@@ -200,6 +200,13 @@ Public NotInheritable Class FrmDash
     End Sub
 
     Private Sub dgvSearchAuth_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvSearchAuth.CellDoubleClick
+        If dgvSearchAuth.CurrentRow Is Nothing Then
+            Exit Sub
+        End If
+        ' The edit icon column already opens the worksheet on its single click.
+        If e.ColumnIndex = ColAuthEdit.Index Then
+            Exit Sub
+        End If
         Dim frmWorkSheet As FrmWorksheet = New FrmWorksheet("edit", dgvSearchAuth.CurrentRow.Cells("ColAuthID").Value.ToString(), False)
         frmWorkSheet.Text = "แก้ไขระเบียน : " & dgvSearchAuth.CurrentRow.Cells("ColAuthID").Value.ToString
         frmWorkSheet.TopLevel = False
