@@ -106,7 +106,7 @@ Public Class FrmManageCate
         ' A query error or a missing parameter row closes the dialog and leaves picPath and the
         ' credentials unset.
         If dt Is Nothing Then
-            Dim oExe As New DbExecute
+            Dim oExe As DbExecute = oExecute
             Select Case oExe.GetError
                 Case Is <> ""
                     Me.Close()
@@ -196,6 +196,7 @@ Public Class FrmManageCate
 
                 oExecute = New DbExecute
                 oExecute.Execute(strSQL)
+                If oExecute.GetError <> "" Then Exit Sub
 
             Case "insert"
 
@@ -223,10 +224,12 @@ Public Class FrmManageCate
 
                 '-----------------
                 oExecute.Execute(strSQL)
+                If oExecute.GetError <> "" Then Exit Sub
 
                 ' The insert supplies no CATEID, so the new id is read back here. Both the picture
                 ' file name and the update below depend on it.
                 strSQL = "select max(cateid) from lib_authcategory"
+                strSQL &= " where CATENAMETHAI = '" & Trim(txtCateNameThai.Text.Replace("'", "''").ToString) & "'"
                 CateID = oExecute.GetResult(strSQL)
                 '-----------------------------
 
@@ -251,6 +254,7 @@ Public Class FrmManageCate
 
                 Dim oExecute1 As New DbExecute
                 oExecute1.Execute(strSQL)
+                If oExecute1.GetError <> "" Then Exit Sub
 
                 '----------------------------
         End Select
@@ -323,18 +327,26 @@ Public Class FrmManageCate
         Dim opf As New OpenFileDialog
         opf.Filter = "(JPEG Files)*.jpg|*.jpg|(JPEG Files)*.jpeg|*.jpeg|(BMP Files)*.bmp| *.bmp|(GIF FILE)*.gif|*.gif|(PNG Files)*.png|*.png"
         If opf.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            ' Bitmap.FromFile keeps the file open while the image lives. PicfilePath is the file
+            ' The picture is copied so the file is not kept open. PicfilePath is the file
             ' that gets uploaded on OK.
-            PBCatePic.Image = System.Drawing.Bitmap.FromFile(opf.FileName)
+            ShowPickedPicture(opf.FileName)
             PicfilePath = opf.FileName
         End If
+    End Sub
+
+    Private Sub ShowPickedPicture(ByVal fileName As String)
+        Dim oldImg As Image = PBCatePic.Image
+        Using src As Image = System.Drawing.Bitmap.FromFile(fileName)
+            PBCatePic.Image = New System.Drawing.Bitmap(src)
+        End Using
+        If oldImg IsNot Nothing Then oldImg.Dispose()
     End Sub
 
     Private Sub PBCatePic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PBCatePic.Click
         Dim opf As New OpenFileDialog
         opf.Filter = "(JPEG Files)*.jpg|*.jpg|(JPEG Files)*.jpeg|*.jpeg|(BMP Files)*.bmp| *.bmp|(GIF FILE)*.gif|*.gif|(PNG Files)*.png|*.png"
         If opf.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            PBCatePic.Image = System.Drawing.Bitmap.FromFile(opf.FileName)
+            ShowPickedPicture(opf.FileName)
             PicfilePath = opf.FileName
         End If
     End Sub
