@@ -113,9 +113,9 @@ Public Class FrmManageSubCate
 
                 Me.SubCateDetail = dt.Rows(0)("CATEGRPDESC").ToString()
 
-                Me.txtCateGrpNameThai.Text = dt.Rows(0)("CATEGRPNAMETHAI").ToString().Replace("''", "'").ToString()
-                Me.txtCateGrpNameEng.Text = dt.Rows(0)("CATEGRPNAMEENG").ToString().Replace("''", "'").ToString()
-                Me.txtGrpDescription.Text = dt.Rows(0)("CATEGRPDESC").ToString().Replace("''", "'").ToString()
+                Me.txtCateGrpNameThai.Text = dt.Rows(0)("CATEGRPNAMETHAI").ToString()
+                Me.txtCateGrpNameEng.Text = dt.Rows(0)("CATEGRPNAMEENG").ToString()
+                Me.txtGrpDescription.Text = dt.Rows(0)("CATEGRPDESC").ToString()
 
                 Me.lblCateName.Text = Me.CateName
 
@@ -149,8 +149,8 @@ Public Class FrmManageSubCate
                     Else
 
                         strSQL = "update LIB_AUTHCATEGROUP"
-                        strSQL &= " set CATEGRPNAMETHAI = '" & Me.txtCateGrpNameThai.Text.Replace("'", "''").ToString & "'"
-                        strSQL &= " , CATEGRPNAMEENG = '" & Me.txtCateGrpNameEng.Text.Replace("'", "''").ToString & "' "
+                        strSQL &= " set CATEGRPNAMETHAI = '" & Trim(Me.txtCateGrpNameThai.Text.Replace("'", "''").ToString) & "'"
+                        strSQL &= " , CATEGRPNAMEENG = '" & Trim(Me.txtCateGrpNameEng.Text.Replace("'", "''").ToString) & "' "
                         strSQL &= " , CATEGRPDESC = '" & Me.txtGrpDescription.Text.Replace("'", "''").ToString & "'"
                         strSQL &= " where CATEGRPID = '" & QuoteText(Me.SubCateID) & "'"
 
@@ -162,9 +162,10 @@ Public Class FrmManageSubCate
                 Case "insert"
                     strSQL = "select CATEGRPID"
                     strSQL &= " from LIB_AUTHCATEGROUP"
-                    strSQL &= " where lower(CATEGRPNAMETHAI) = '" & Trim(Me.txtCateGrpNameThai.Text.Replace("'", "''").ToString.ToLower) & "'"
-                    strSQL &= " or lower(CATEGRPNAMEENG) = '" & Trim(Me.txtCateGrpNameEng.Text.Replace("'", "''").ToString.ToLower) & "' "
-                    strSQL &= " and CATEGRPID <> '" & QuoteText(Me.SubCateID) & "'"
+                    strSQL &= " where (lower(CATEGRPNAMETHAI) = '" & Trim(Me.txtCateGrpNameThai.Text.Replace("'", "''").ToString.ToLower) & "'"
+                    strSQL &= " or lower(CATEGRPNAMEENG) = '" & Trim(Me.txtCateGrpNameEng.Text.Replace("'", "''").ToString.ToLower) & "') "
+                    ' A new sub category has no id, and '' is NULL, which no row would pass.
+                    If Me.SubCateID <> "" Then strSQL &= " and CATEGRPID <> '" & QuoteText(Me.SubCateID) & "'"
                     strSQL &= " and CATEID = '" & QuoteText(Me.CateID) & "'"
 
                     Dim db As New BelsaVik.Database.DbExecute
