@@ -107,8 +107,8 @@ Public NotInheritable Class FrmMenu
     End Function
 
     ''' <summary>
-    ''' Looks nodes up by key and sets their Text. All four nodes must still exist, and they exist
-    ''' only for administrators because removeMenu deletes them for everyone else.
+    ''' Looks nodes up by key and sets their Text. The four nodes exist only for administrators
+    ''' because removeMenu deletes them for everyone else, so their Text is set only when present.
     ''' </summary>
     Public Overrides Sub Refresh()
         MyBase.Refresh()
@@ -119,10 +119,12 @@ Public NotInheritable Class FrmMenu
         Word_ManageCategory = dict("Word_ManageCategory")
         Word_SearchAuth = dict("Word_SearchAuth")
         Word_IncompleteAuth = dict("Word_IncompleteAuth")
-        treMenu.Nodes("mnuCreateAuth").Text = Word_CreateAuth
-        treMenu.Nodes("mnuSearchAuth").Text = Word_SearchAuth
-        treMenu.Nodes("mnuCategory").Text = Word_ManageCategory
-        treMenu.Nodes("mnuDashBoard").Text = Word_IncompleteAuth
+        If treMenu.Nodes.ContainsKey("mnuCreateAuth") Then
+            treMenu.Nodes("mnuCreateAuth").Text = Word_CreateAuth
+            treMenu.Nodes("mnuSearchAuth").Text = Word_SearchAuth
+            treMenu.Nodes("mnuCategory").Text = Word_ManageCategory
+            treMenu.Nodes("mnuDashBoard").Text = Word_IncompleteAuth
+        End If
 
     End Sub
 
