@@ -120,13 +120,18 @@ Public Class FrmShowControlRec
                 strSQL = strSQL & " where BIBID = :rec_id"
                 strSQL = strSQL & " order by LINENUMBER ASC"
 
-                If Conn.State = ConnectionState.Closed Then Conn.Open()
-                Cmd = New OracleCommand(strSQL, Conn)
-                Cmd.Parameters.Add("rec_id", rec_id)
-                Da = New OracleDataAdapter(Cmd)
                 Dim DS_Control_Data As New DataSet
-                Da.Fill(DS_Control_Data, "ListBib")
-                Conn.Close()
+                Try
+                    If Conn.State = ConnectionState.Closed Then Conn.Open()
+                    Cmd = New OracleCommand(strSQL, Conn)
+                    Cmd.Parameters.Add("rec_id", rec_id)
+                    Da = New OracleDataAdapter(Cmd)
+                    Da.Fill(DS_Control_Data, "ListBib")
+                Finally
+                    Conn.Close()
+                    If Da IsNot Nothing Then Da.Dispose()
+                    If Cmd IsNot Nothing Then Cmd.Dispose()
+                End Try
                 dt = DS_Control_Data.Tables("ListBib")
             Case "article"
                 strSQL = "select  TAGID, INDICATOR1, INDICATOR2, SUBFIELD, AUTHLINK  "
@@ -134,13 +139,18 @@ Public Class FrmShowControlRec
                 strSQL = strSQL & " where JMARCID = :rec_id"
                 strSQL = strSQL & " order by LINENUMBER ASC"
 
-                If Conn.State = ConnectionState.Closed Then Conn.Open()
-                Cmd = New OracleCommand(strSQL, Conn)
-                Cmd.Parameters.Add("rec_id", rec_id)
-                Da = New OracleDataAdapter(Cmd)
                 Dim DS_Control_Data As New DataSet
-                Da.Fill(DS_Control_Data, "ListArticle")
-                Conn.Close()
+                Try
+                    If Conn.State = ConnectionState.Closed Then Conn.Open()
+                    Cmd = New OracleCommand(strSQL, Conn)
+                    Cmd.Parameters.Add("rec_id", rec_id)
+                    Da = New OracleDataAdapter(Cmd)
+                    Da.Fill(DS_Control_Data, "ListArticle")
+                Finally
+                    Conn.Close()
+                    If Da IsNot Nothing Then Da.Dispose()
+                    If Cmd IsNot Nothing Then Cmd.Dispose()
+                End Try
                 dt = DS_Control_Data.Tables("ListArticle")
         End Select
 
@@ -174,13 +184,18 @@ Public Class FrmShowControlRec
                 strSQL = strSQL & " from lib_bibfilter"
                 strSQL = strSQL & " where bibid = :rec_id"
 
-                If Conn.State = ConnectionState.Closed Then Conn.Open()
-                Cmd = New OracleCommand(strSQL, Conn)
-                Cmd.Parameters.Add("rec_id", rec_id)
-                Da = New OracleDataAdapter(Cmd)
                 Dim DS_Control_Data As New DataSet
-                Da.Fill(DS_Control_Data, "ListBib")
-                Conn.Close()
+                Try
+                    If Conn.State = ConnectionState.Closed Then Conn.Open()
+                    Cmd = New OracleCommand(strSQL, Conn)
+                    Cmd.Parameters.Add("rec_id", rec_id)
+                    Da = New OracleDataAdapter(Cmd)
+                    Da.Fill(DS_Control_Data, "ListBib")
+                Finally
+                    Conn.Close()
+                    If Da IsNot Nothing Then Da.Dispose()
+                    If Cmd IsNot Nothing Then Cmd.Dispose()
+                End Try
                 dt = DS_Control_Data.Tables("ListBib")
                 ' Header rows appear in the order they are added. Only the first matching row is
                 ' used.
@@ -193,13 +208,18 @@ Public Class FrmShowControlRec
                 strSQL = strSQL & " from lib_srljfilter"
                 strSQL = strSQL & " where jmarcid = :rec_id"
 
-                If Conn.State = ConnectionState.Closed Then Conn.Open()
-                Cmd = New OracleCommand(strSQL, Conn)
-                Cmd.Parameters.Add("rec_id", rec_id)
-                Da = New OracleDataAdapter(Cmd)
                 Dim DS_Control_Data As New DataSet
-                Da.Fill(DS_Control_Data, "ListBib")
-                Conn.Close()
+                Try
+                    If Conn.State = ConnectionState.Closed Then Conn.Open()
+                    Cmd = New OracleCommand(strSQL, Conn)
+                    Cmd.Parameters.Add("rec_id", rec_id)
+                    Da = New OracleDataAdapter(Cmd)
+                    Da.Fill(DS_Control_Data, "ListBib")
+                Finally
+                    Conn.Close()
+                    If Da IsNot Nothing Then Da.Dispose()
+                    If Cmd IsNot Nothing Then Cmd.Dispose()
+                End Try
                 dt = DS_Control_Data.Tables("ListBib")
                 If dt.Rows.Count > 0 Then
                     DT_Header.Rows.Add("ชื่อวารสาร", "Journal title", dt.Rows(0).Item("source").ToString)
