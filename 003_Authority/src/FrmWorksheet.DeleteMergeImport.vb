@@ -521,6 +521,7 @@ Partial Public Class FrmWorksheet
             ReadFile = New StreamReader(a_file)
             Dim StrAll As String
             StrAll = ReadFile.ReadToEnd
+            ReadFile.Close()
 
             ' Records end with 0x1D, so one complete record splits into exactly two parts: the
             ' record and an empty tail. Any other count, meaning several records or no terminator,
@@ -549,8 +550,8 @@ Partial Public Class FrmWorksheet
                     Tag = MainStr.Substring(0, 3)
                     Select Case Tag
                         ' Tags are three-digit strings, so this string range sorts as the numbers
-                        ' would. Tags 001 through 010 are stored whole, with empty indicators.
-                        Case "001" To "010"
+                        ' would. Tags 001 through 009 are stored whole, with empty indicators.
+                        Case "001" To "009"
                             DT_TEMP_AUTHORITY.Rows.Add(Tag, "", "", rowFields(fieldCount).ToString, "")
                         Case Else
                             ' The first two characters are the indicators. Every 0x1F subfield
