@@ -26,19 +26,22 @@ Partial Public Class FrmWorksheet
             Select Case strTagID
                 Case "915"
                     SbFt = ""
+                    LangShort = ""
+                    LangCode = ""
+                    LinkID = ""
                     ' The old link rows for this authority are deleted once, on the first 915 row.
-                    ' If the delete throws, Flag_915 stays False and the next 915 row tries again.
+                    ' If the delete fails, no links are inserted and the language link save stops.
                     ' With no 915 rows, the stored links are left as they are.
                     If Flag_915 = False Then Flag_915 = Delete_915(AuthorityID)
+                    If Flag_915 = False Then Exit Sub
 
                     arrData = row.Cells("Content").Value.ToString.Split(CChar(SubfieldCode))
                     ' Element 0 is the text before the first subfield code and is skipped. An
                     ' empty element, from two codes in a row, makes Substring(0, 1) throw.
                     For SbF As Integer = 1 To arrData.Length - 1
                         Select Case arrData(SbF).Substring(0, 1)
-                            ' LangShort, LangCode and LinkID are not reset per row, so a 915
-                            ' missing one of these subfields inserts the value from the previous
-                            ' 915.
+                            ' LangShort, LangCode and LinkID are reset per row, so a 915
+                            ' missing one of these subfields inserts an empty value.
                             Case "0"
                                 LangShort = arrData(SbF).Substring(1).ToString
                             Case "1"
@@ -50,8 +53,8 @@ Partial Public Class FrmWorksheet
                         End Select
                     Next
                     ' Substring(4) drops the leading " -- ". A 915 with no subfield other than 0,
-                    ' 1 and 2 leaves SbFt empty, and this throws.
-                    SbFt = Trim(SbFt.Substring(4).ToString)
+                    ' 1 and 2 leaves SbFt empty, and it stays empty.
+                    If SbFt.Length >= 4 Then SbFt = Trim(SbFt.Substring(4).ToString)
 
                     InsertLinkLang(AuthorityID, LangShort, LangCode, LinkID, SbFt)
 
@@ -75,13 +78,14 @@ Partial Public Class FrmWorksheet
 
             Dim DB As New Database.DbExecute
             DB.Execute(strSQL)
+            If DB.GetError <> "" Then MessageBox.Show(DB.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
     Private Function Delete_915(ByVal auth_id As String) As Boolean
-        ' Returns True only when the delete ran without an exception.
+        ' Returns True only when the delete ran without an error.
         Delete_915 = False
         Try
             strSQL = "delete from LIB_AUTHLINKLANG"
@@ -89,9 +93,13 @@ Partial Public Class FrmWorksheet
 
             Dim DB As New Database.DbExecute
             DB.Execute(strSQL)
+            If DB.GetError <> "" Then
+                MessageBox.Show(DB.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Function
+            End If
             Delete_915 = True
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Function
@@ -381,10 +389,10 @@ Partial Public Class FrmWorksheet
         Dim strData As String = worksheet2Marc(False)
 
         If format = ExportFormat.MARC Then
-            ' Encoding.UTF8 writes a byte-order mark before the record, and WriteLine adds a line
-            ' break after the record terminator.
-            Dim file As New StreamWriter(dlgSaveFile.FileName, False, Encoding.UTF8)
-            file.WriteLine(strData)
+            ' UTF-8 is written without a byte-order mark, and nothing follows the record
+            ' terminator.
+            Dim file As New StreamWriter(dlgSaveFile.FileName, False, New UTF8Encoding(False))
+            file.Write(strData)
             file.Close()
             Check_Export_Status = True
             Exit Sub
@@ -451,7 +459,7 @@ Partial Public Class FrmWorksheet
                         Case "001" To "009"
                             content = krow("Content").ToString.Replace(Chr(30), "").ToString
                             fields.Append(content) : fields.Append(Chr(30))
-                            sumBA = fields.ToString.Length
+                            sumBA = Encoding.UTF8.GetByteCount(fields.ToString)
                             ' Each directory entry is the tag, then the field length in four
                             ' digits, then its start offset in five digits, counted from the first
                             ' data field. E.g. 001 "abc" becomes "abc" plus a terminator, so sumBA
@@ -460,12 +468,12 @@ Partial Public Class FrmWorksheet
                             bfAddressBuilder.Append(tag_id & Format(sumBA - total_directory, "0000") & Format(total_directory, "00000"))
                             total_directory = sumBA
                         Case Else
-                            indicator1 = krow("Indc1").ToString
-                            indicator2 = krow("Indc2").ToString
+                            indicator1 = krow("Indc1").ToString.Replace("#", " ")
+                            indicator2 = krow("Indc2").ToString.Replace("#", " ")
                             ' Chr(31) is the MARC subfield delimiter, and Chr(30) ends each field.
                             content = krow("Content").ToString.Replace(SubfieldCode, Chr(31))
                             fields.Append(indicator1) : fields.Append(indicator2) : fields.Append(content) : fields.Append(Chr(30))
-                            sumBA = fields.ToString.Length
+                            sumBA = Encoding.UTF8.GetByteCount(fields.ToString)
                             bfAddressBuilder.Append(tag_id & Format(sumBA - total_directory, "0000") & Format(total_directory, "00000"))
                             total_directory = sumBA
                     End Select
@@ -514,7 +522,7 @@ Partial Public Class FrmWorksheet
                 btnViewOPAC.Enabled = False
                 btnDeleteRecord.Enabled = False
 
-                Select Case AuthorityID
+                Select Case AuthorityTypeID
                     Case "1"
                         btnLCSH.Enabled = False
                     Case "2"
