@@ -513,7 +513,7 @@ Partial Public Class FrmWorksheet
 
         cmsTemplate.Items.Clear()
         Dim tsiTemplate As ToolStripMenuItem
-        For Each drv As DataRow In dt.Rows
+        For Each drv As DataRow In If(IsNothing(dt), New DataTable().Rows, dt.Rows)
             tsiTemplate = New ToolStripMenuItem
             tsiTemplate.Text = drv("templatename").ToString
             tsiTemplate.Tag = drv("templateid").ToString
