@@ -18,6 +18,7 @@ Partial Public Class FrmWorksheet
         Dim strSQL As String
         Dim strReturn As String
         Dim i As Integer
+        Dim saveFailed As Boolean = False
 
         'Open
         '1) Reset all reference id.
@@ -218,7 +219,7 @@ Partial Public Class FrmWorksheet
 
                                     field = row.Cells("Content").Value.ToString.Split(SubfieldCode)
                                     For i = 1 To field.Length - 1
-                                        If field(i).Substring(0, 1) = "0" Then
+                                        If field(i).Length > 0 AndAlso field(i).Substring(0, 1) = "0" Then
                                             linkfield = field(i).Substring(1).ToString
                                             Exit For
                                         End If
@@ -348,6 +349,7 @@ Partial Public Class FrmWorksheet
 
                 Dim FoundSeeAlso As Boolean = False
                 Dim authHistoryID As String = FCP.HoldAuthHistory(AuthorityID, BelsaVik.Member.Users.UserID, "4")
+                strReturn = ""
 
                 For Each row As DataGridViewRow In dgvWorkSheet.Rows
                     Select Case row.Cells("TagID").Value.ToString
@@ -368,6 +370,7 @@ Partial Public Class FrmWorksheet
 
                             Dim dbIns As New BelsaVik.Database.DbExecute
                             dbIns.Execute(strSQL)
+                            strReturn &= dbIns.GetError
 
                         Case "002" To "010" 'เปลี่ยน 009 --> 010
 
@@ -381,6 +384,7 @@ Partial Public Class FrmWorksheet
                                      " '" & findID & "')"
                             Dim dbIns As New BelsaVik.Database.DbExecute
                             dbIns.Execute(strSQL)
+                            strReturn &= dbIns.GetError
 
                             ' 7) insert see from table and see also table
 
@@ -396,6 +400,7 @@ Partial Public Class FrmWorksheet
                             strSQL &= " where authid = '" & row.Cells("RealContent").Value.ToString.Replace("'", "''") & "'"
                             Dim dbUpd As New BelsaVik.Database.DbExecute
                             dbUpd.Execute(strSQL)
+                            strReturn &= dbUpd.GetError
 
                             '3) update see also table for authid = id , refid = this
                             strSQL = "update lib_authmain"
@@ -404,6 +409,7 @@ Partial Public Class FrmWorksheet
                             strSQL &= " where authid = '" & AuthorityID & "'"
                             Dim dbUpd2 As New BelsaVik.Database.DbExecute
                             dbUpd2.Execute(strSQL)
+                            strReturn &= dbUpd2.GetError
 
                             FoundSee = True
                             AuthoritySeeStatusAfter = "2"
@@ -437,6 +443,7 @@ Partial Public Class FrmWorksheet
 
                             Dim dbIns As New BelsaVik.Database.DbExecute
                             dbIns.Execute(strSQL)
+                            strReturn &= dbIns.GetError
 
                             '5) insert a new 5 xx after the finished.
 
@@ -462,6 +469,7 @@ Partial Public Class FrmWorksheet
 
                             Dim dbDelSee As New BelsaVik.Database.DbExecute
                             dbDelSee.Execute(strSQL)
+                            strReturn &= dbDelSee.GetError
 
                             '5.3) Add a new 5xx and subfield "AB" before the save.
                             Dim rowNum As Integer = 0
@@ -470,6 +478,7 @@ Partial Public Class FrmWorksheet
 
                             Dim dbSeeLinenum As New BelsaVik.Database.DbExecute
                             rowNum = dbSeeLinenum.GetResult(strSQL) + 1
+                            strReturn &= dbSeeLinenum.GetError
 
                             strSQL = "insert into LIB_AUTHSEEALSO(AUTHID,REFID, REFTAG, REFINDC1, REFINDC2, REFCONTENT, LINENUM, REFSYMBOL)"
                             strSQL &= " values('" & row.Cells("RealContent").Value.ToString.Replace("'", "''").ToString & "',"
@@ -483,6 +492,7 @@ Partial Public Class FrmWorksheet
 
                             Dim dbInsSee As New BelsaVik.Database.DbExecute
                             dbInsSee.Execute(strSQL)
+                            strReturn &= dbInsSee.GetError
 
                             strSQL = "update LIB_AUTHMAIN "
                             strSQL &= " set SEEALSOSTATUS = '1'"
@@ -490,6 +500,7 @@ Partial Public Class FrmWorksheet
 
                             Dim dbup As New BelsaVik.Database.DbExecute
                             dbup.Execute(strSQL)
+                            strReturn &= dbup.GetError
 
                             FoundSeeAlso = True
 
@@ -505,6 +516,7 @@ Partial Public Class FrmWorksheet
                                      " '" & findID & "')"
                             Dim dbIns As New BelsaVik.Database.DbExecute
                             dbIns.Execute(strSQL)
+                            strReturn &= dbIns.GetError
 
                     End Select
 
@@ -517,6 +529,11 @@ Partial Public Class FrmWorksheet
 
                 'set mode to edit.
                 AuthorityMode = "edit"
+
+                If strReturn <> "" Then
+                    saveFailed = True
+                    MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "07", formID, c, "11") & vbCrLf & strReturn, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                End If
                 ' Read back as the edit branch does, so the record's heading, views and tag stand as saved.
                 ReloadAuth()
 
@@ -526,7 +543,9 @@ Partial Public Class FrmWorksheet
 
         Refresh()
         OrganizeScreen()
-        MessageBox.Show(Alert_Save_Complete, "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        If Not saveFailed Then
+            MessageBox.Show(Alert_Save_Complete, "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End If
 
     End Sub
 
