@@ -63,6 +63,9 @@ Partial Public Class FrmWorksheet
 
         Dim db As New DbExecute
         dt = db.GetRows(strSQL)
+        If dt.Rows.Count = 0 Then
+            Return dtresult
+        End If
 
         Dim SeeStatus, SeeAlsoStatus, LinkLangStatus, ComplexRelationStatus, SetCategoryStatus As String
         Dim SeeID As String
@@ -99,7 +102,7 @@ Partial Public Class FrmWorksheet
                 End If
                 CurRel = "Use for"
 
-                dtresult.Rows.Add(ToShowRel, drow("UNHEADING").ToString, drow("UNHEADING").ToString)
+                dtresult.Rows.Add(ToShowRel, drow("UNHEADING").ToString, System.Net.WebUtility.HtmlEncode(drow("UNHEADING").ToString))
             Next
         End If
 
