@@ -334,10 +334,10 @@ Public Class fcConvertView
 
                                 If symbol <> "w" Then
                                     Select Case Symbol_st
-                                        ' Before a $b nothing is appended, so the two texts join
-                                        ' with no space between them.
+                                        ' Before a $b the text gets a single space, whether or not
+                                        ' it ends in punctuation.
                                         Case "b"
-                                            heading &= Tmp_content
+                                            heading &= Tmp_content & " "
                                         Case "c", "d", "e", "m", "n", "o"
                                             If have_check = True Then
                                                 heading &= Tmp_content & " "
@@ -1058,13 +1058,13 @@ Public Class fcConvertView
                     End If
 
                 Case Else
-                    result = SubfieldCode & CatalogArr(i).ToString
+                    result &= SubfieldCode & CatalogArr(i).ToString
 
             End Select
 
         Next
 
-
+        Return result
     End Function
 
 #End Region
