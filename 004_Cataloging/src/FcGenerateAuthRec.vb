@@ -2170,7 +2170,7 @@ Public Class FcGenerateAuthRec
         ' Joins each record to its type row for the Thai and English type names. A record whose
         ' TYPEID has no row in LIB_AUTHTYPE is not returned.
         strSQL &= " and a.TYPEID = b.TYPEID"
-        strSQL &= " order by substr(AUTHVIEWCATALOG,100) ASC"
+        strSQL &= " order by substr(AUTHVIEWCATALOG,1,100) ASC"
 
         return_sql = strSQL
 
