@@ -75,7 +75,7 @@ Public NotInheritable Class FrmAddTag
     End Sub
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
-        If Trim(txtTag.Text) <> "" Then
+        If txtTag.Text.Trim.Length >= 3 AndAlso IsNumeric(txtTag.Text) Then
             Me.DialogResult = Windows.Forms.DialogResult.OK
         End If
 
