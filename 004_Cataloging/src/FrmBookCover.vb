@@ -83,7 +83,7 @@ Public NotInheritable Class FrmBookCover
         ' display URLs.
         Dim sqlStr As String = "select url||'|'||download from lib_fileurl where groupname=:GroupName "
         Dim realPath As String = db.GetResult(sqlStr, New BelsaVik.Database.SQLParam(":GroupName", "Book Cover", Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100))
-        If realPath = "" AndAlso db.GetError <> "" Then
+        If realPath = "" Then
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "00", formID, 1, "1") & vbCrLf & db.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Else
             Me.picPath = realPath.Split("|"c)(0)
@@ -187,6 +187,9 @@ Public NotInheritable Class FrmBookCover
             aFail.Add(bibDir & "-" & wbs.Name.Replace("wbs", "").ToLower & "-t.gif")
         End If
         Me.Cursor = Cursors.Default
+        If aFail.Count > 0 Then
+            MessageBox.Show(getMessage("ไม่สามารถลบไฟล์ vbCrLf{0}vbCrLf ได้", String.Join(vbCrLf, aFail)), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End If
 
         ' At least one contents slot is always kept, because the add button takes the maximum over
         ' the names in this panel.
@@ -197,7 +200,8 @@ Public NotInheritable Class FrmBookCover
             Dim NoImageUrl As String = My.Application.Info.DirectoryPath.Replace(" ", "%20") & "/NoImageBook.png"
             Dim ImageUrl As String = ""
             ImageUrl = dwnPath & "/" & bibDir & "/" & bibDir & "-" & wbs.Name.Replace("wbs", "").ToLower & "-t.gif?r=" & Now.Ticks.ToString
-            img.NavigateUrl(wbs, ImageUrl, True, "", NoImageUrl, Nothing, wbs, False)
+            Dim ca As New Action(Of WebBrowser, Boolean)(AddressOf browseAndUpload)
+            img.NavigateUrl(wbs, ImageUrl, True, "", NoImageUrl, ca, wbs, False)
         End If
 
     End Sub
