@@ -163,7 +163,7 @@ Public NotInheritable Class FrmDash
     Private Sub dgvDash_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDash.CellClick
         If dgvDash.CurrentRow Is Nothing Then Exit Sub
         ' A single click acts only on the process image column.
-        If dgvDash.Columns(e.ColumnIndex) Is dgvDash.Columns("ColProcess") Then
+        If e.ColumnIndex >= 0 AndAlso dgvDash.Columns(e.ColumnIndex) Is dgvDash.Columns("ColProcess") Then
             callFunction(dgvDash.CurrentRow.Cells("ColID").Value)
         End If
     End Sub
