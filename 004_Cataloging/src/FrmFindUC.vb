@@ -169,6 +169,7 @@ Public NotInheritable Class FrmFindUC
 
         Cursor = Cursors.WaitCursor
 
+        Try
         Select Case searchType
             Case SearchFrom.TITLE
                 uclist = uc.getUCBib(lmsservice.SearchType.Title, keyword, "*", lmsservice.RecordType.Master, pageNo, perPage, totalRecord)
@@ -182,6 +183,12 @@ Public NotInheritable Class FrmFindUC
                 uclist = uc.getUCBib(lmsservice.SearchType.ISBN, keyword, "*", lmsservice.RecordType.Master, pageNo, perPage, totalRecord)
 
         End Select
+        Catch ex As Exception
+            uclist = Nothing
+            totalRecord = 0
+            MessageBox.Show(getMessage("ไม่สามารถเชื่อมต่อ Web sevice ได้") + vbNewLine + _
+                            ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
 
         dgvSearch.Rows.Clear()
         If Not uclist Is Nothing Then
