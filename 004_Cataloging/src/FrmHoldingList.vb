@@ -77,7 +77,7 @@ Public NotInheritable Class FrmHoldingList
     End Sub
 
     Private Sub dgvHolding_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvHolding.CellDoubleClick
-        If dgvHolding.CurrentRow Is Nothing Then Return
+        If e.RowIndex < 0 OrElse dgvHolding.CurrentRow Is Nothing Then Return
         _holdingid = dgvHolding.CurrentRow.Cells(ColHoldID.Name).Value.ToString
         Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
