@@ -11,9 +11,11 @@ Public NotInheritable Class FrmItem
 
     Private strSQL As String
     ''' <summary>
-    ''' Starts empty. Only btnAccLink_Click replaces it, and saveItem writes exactly these links.
+    ''' Starts empty. Only btnAccLink_Click replaces it; once it has, saveItem writes exactly these links, and
+    ''' until then it keeps the stored ones.
     ''' </summary>
     Private accomList As List(Of String) = New List(Of String)
+    Private accomTaken As Boolean = False
     Private prevStatus As String = ""
 
     Private bibid2_0 As String
@@ -97,6 +99,7 @@ Public NotInheritable Class FrmItem
 
         End If
 
+        If dt Is Nothing OrElse dt.Rows.Count = 0 Then Return
         dgvHeader.Rows.Clear()
         With dt.Rows(0)
             ' On a parallel site with no 2.0 link, the local bib id is left blank in the header.
@@ -518,7 +521,10 @@ Public NotInheritable Class FrmItem
         Dim frmAccom = New FrmAccompany(_itemid, _mode)
         If frmAccom.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' In view mode the dialog is only browsed, and its list is never taken.
-            If _mode <> OpenMode.View_Only Then accomList = frmAccom.getAccompanyList
+            If _mode <> OpenMode.View_Only Then
+                accomList = frmAccom.getAccompanyList
+                accomTaken = True
+            End If
         End If
     End Sub
 
@@ -589,12 +595,12 @@ Public NotInheritable Class FrmItem
 
     Private Sub btnSetDefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetDefault.Click
         ' These become the defaults loadItem uses for a new item or an empty field.
-        LocalSettings.Default.CatDefaultItemclass = cmbItemClass.SelectedValue.ToString
-        LocalSettings.Default.CatDefaultLocation = cmbLocation.SelectedValue.ToString
-        LocalSettings.Default.CatDefaultCurrentLocation = cmbCurLocate.SelectedValue.ToString
-        LocalSettings.Default.CatDefaultCollection = cmbCollection.SelectedValue.ToString
-        LocalSettings.Default.CatDefaultItemStatus = cmbItemStatus.SelectedValue.ToString
-        LocalSettings.Default.CatDefaultItemSource = cmbItemSource.SelectedValue.ToString
+        LocalSettings.Default.CatDefaultItemclass = Convert.ToString(cmbItemClass.SelectedValue)
+        LocalSettings.Default.CatDefaultLocation = Convert.ToString(cmbLocation.SelectedValue)
+        LocalSettings.Default.CatDefaultCurrentLocation = Convert.ToString(cmbCurLocate.SelectedValue)
+        LocalSettings.Default.CatDefaultCollection = Convert.ToString(cmbCollection.SelectedValue)
+        LocalSettings.Default.CatDefaultItemStatus = Convert.ToString(cmbItemStatus.SelectedValue)
+        LocalSettings.Default.CatDefaultItemSource = Convert.ToString(cmbItemSource.SelectedValue)
         LocalSettings.Default.Save()
     End Sub
 
@@ -858,12 +864,14 @@ Public NotInheritable Class FrmItem
                 End If
 
                 '------------- part access ------------------
-                strSQL = "delete lib_accompanying where itemid=:ItemID "
-                oraCmd.CommandText = strSQL
-                oraCmd.CommandType = CommandType.Text
-                oraCmd.Parameters.Clear()
-                oraCmd.Parameters.Add(":ItemID", _itemid)
-                oraCmd.ExecuteNonQuery()
+                If accomTaken Then
+                    strSQL = "delete lib_accompanying where itemid=:ItemID "
+                    oraCmd.CommandText = strSQL
+                    oraCmd.CommandType = CommandType.Text
+                    oraCmd.Parameters.Clear()
+                    oraCmd.Parameters.Add(":ItemID", _itemid)
+                    oraCmd.ExecuteNonQuery()
+                End If
 
                 ' accomList is filled only when the accompanying dialog closes with OK outside
                 ' view mode.
