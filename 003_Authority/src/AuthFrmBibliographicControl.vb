@@ -193,8 +193,11 @@ Public Class AuthFrmBibliographicControl
                 End If
                 Da = New Oracle.ManagedDataAccess.Client.OracleDataAdapter(strSQL, Conn)
                 Dim Ds1290 As New DataSet
-                Da.Fill(Ds1290, "ListArticle")
-                Conn.Close()
+                Try
+                    Da.Fill(Ds1290, "ListArticle")
+                Finally
+                    Conn.Close()
+                End Try
                 dt = Ds1290.Tables("ListArticle")
         End Select
         dgvLinkBIB.Rows.Clear()
@@ -259,8 +262,11 @@ Public Class AuthFrmBibliographicControl
                 End If
                 Da = New Oracle.ManagedDataAccess.Client.OracleDataAdapter(strSQL, Conn)
                 Dim Ds1290 As New DataSet
-                Da.Fill(Ds1290, "ListBib")
-                Conn.Close()
+                Try
+                    Da.Fill(Ds1290, "ListBib")
+                Finally
+                    Conn.Close()
+                End Try
                 dt = Ds1290.Tables("ListBib")
             Case "article"
                 strSQL = "select  TAGID, INDICATOR1, INDICATOR2, SUBFIELD, AUTHLINK  "
@@ -273,8 +279,11 @@ Public Class AuthFrmBibliographicControl
                 End If
                 Da = New Oracle.ManagedDataAccess.Client.OracleDataAdapter(strSQL, Conn)
                 Dim Ds1290 As New DataSet
-                Da.Fill(Ds1290, "ListArticle")
-                Conn.Close()
+                Try
+                    Da.Fill(Ds1290, "ListArticle")
+                Finally
+                    Conn.Close()
+                End Try
                 dt = Ds1290.Tables("ListArticle")
         End Select
 
@@ -307,8 +316,11 @@ Public Class AuthFrmBibliographicControl
                 End If
                 Da = New Oracle.ManagedDataAccess.Client.OracleDataAdapter(strSQL, Conn)
                 Dim Ds1290 As New DataSet
-                Da.Fill(Ds1290, "ListBib")
-                Conn.Close()
+                Try
+                    Da.Fill(Ds1290, "ListBib")
+                Finally
+                    Conn.Close()
+                End Try
                 dt = Ds1290.Tables("ListBib")
 
                 If dt.Rows.Count > 0 Then
@@ -326,8 +338,11 @@ Public Class AuthFrmBibliographicControl
                 End If
                 Da = New Oracle.ManagedDataAccess.Client.OracleDataAdapter(strSQL, Conn)
                 Dim Ds1290 As New DataSet
-                Da.Fill(Ds1290, "ListBib")
-                Conn.Close()
+                Try
+                    Da.Fill(Ds1290, "ListBib")
+                Finally
+                    Conn.Close()
+                End Try
                 dt = Ds1290.Tables("ListBib")
 
                 If dt.Rows.Count > 0 Then
