@@ -821,7 +821,7 @@ Public Class AuthFrmGBProcess
                 End If
 
             Catch ex As Exception
-
+                listprocess = False
             End Try
 
             c += 1
