@@ -83,7 +83,7 @@ Public Class AuthFrmLinkTag
     End Sub
 
     Private Sub dgvLinkBibTag_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvLinkBibTag.CellClick
-
+        If e.RowIndex < 0 Then Exit Sub
         ' Indices 0, 8 and 9 are the positions of the check, edit and delete columns. Reordering
         ' the columns in the designer changes which action a click runs.
         Select Case dgvLinkBibTag.CurrentCell.ColumnIndex
