@@ -232,6 +232,7 @@ Public Class AuthFrmManage5XX2
     End Sub
 
     Private Sub dgvBroader_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvBroader.CellClick
+        If e.RowIndex < 0 Then Exit Sub
         ' mnuInd is shared by all three grids. This records which grid its chosen item is written
         ' back to.
         CurrentProcess = "Broader"
@@ -303,6 +304,7 @@ Public Class AuthFrmManage5XX2
 
 
     Private Sub dgvNarrower_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvNarrower.CellClick
+        If e.RowIndex < 0 Then Exit Sub
         CurrentProcess = "Narrower"
         Try
             Select Case dgvNarrower.CurrentCell.ColumnIndex
