@@ -160,6 +160,7 @@ Public Class AuthFrmMergeRec
     End Sub
 
     Private Sub dgvShowSimilarity_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvShowSimilarity.CellClick
+        If e.RowIndex < 0 Then Exit Sub
         Try
             Dim current_col = dgvShowSimilarity.CurrentCell.ColumnIndex
             ' Index 8 is the delete image column, by designer column order. Reordering the columns
