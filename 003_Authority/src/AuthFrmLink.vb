@@ -219,9 +219,14 @@ Public Class AuthFrmLink
                     txtSearchAuth.Text = check_value
                 ' A leading delimiter other than Subfieldcode is replaced. Character 1 is kept as
                 ' the code letter and character 2 is uppercased, so "|acats" becomes Subfieldcode
-                ' & "aCats". Later delimiters and a trailing period stay as typed. The text needs
-                ' at least three characters or Substring(2, 1) throws.
+                ' & "aCats". Later delimiters and a trailing period stay as typed. Text shorter
+                ' than three characters holds no heading, so it is cleared with a warning.
                 Case "$", "|", "\", "^"
+                    If txtSearchAuth.Text.Length < 3 Then
+                        MessageBox.Show(Alert_FillKeyword, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        txtSearchAuth.Text = ""
+                        Exit Sub
+                    End If
                     check_char = txtSearchAuth.Text.Substring(2, 1).ToUpper.ToString & txtSearchAuth.Text.Substring(3).ToString
                     check_value = Subfieldcode & txtSearchAuth.Text.Substring(1, 1).ToString & check_char
                     txtSearchAuth.Text = check_value
