@@ -442,6 +442,7 @@ Public Class AuthFrmLink
         Dim status As String = ""
         Dim db As DbExecute
 
+        If e.RowIndex < 0 Then Exit Sub
         ' The cases are grid column indexes in designer order: 6 is ColAuthRelation and 12 is
         ' ColAuthEdit. Reordering the designer columns changes what each case handles.
         Select Case dgvSearchAuth.CurrentCell.ColumnIndex

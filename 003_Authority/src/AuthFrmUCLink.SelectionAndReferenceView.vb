@@ -362,7 +362,7 @@ Partial Public NotInheritable Class AuthFrmUCLink
 
 
     Private Sub dgvSearchAuth_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSearchAuth.CellClick
-        If dgvSearchAuth.CurrentRow Is Nothing Then Return
+        If dgvSearchAuth.CurrentRow Is Nothing OrElse e.RowIndex < 0 Then Return
         txtMarcHeading.Text = dgvSearchAuth.CurrentRow.Cells("ColRealCat").Value.ToString
         Me.Return_Auth_Data = txtMarcHeading.Text
         Me.Return_Auth_ID = dgvSearchAuth.CurrentRow.Cells("ColRealAuthID").Value.ToString
