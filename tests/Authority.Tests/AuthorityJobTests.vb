@@ -403,6 +403,18 @@ Public Class AuthorityJobTests
     End Sub
 
     <Fact>
+    Public Sub U07_AddingWithNoHeadingAsksForOneAndCreatesNoRecord()
+        Dim before = Scalar("select count(*) from lib_authmain")
+        Dim lookup = HeadingLookup()
+        Dim dialog = lookup.getForm("650", "", "2", "", "BIB", "MARC")
+        dialog.Show()
+        Dim bar = Session.Find(Of ToolStrip)(dialog, "ToolStrip1")
+        Assert.Single(Session.Answering("OK", Sub() CType(bar.Items("tsbAddAuth1"), ToolStripButton).PerformClick()))
+        Assert.Equal(before, Scalar("select count(*) from lib_authmain"))
+        dialog.Close()
+    End Sub
+
+    <Fact>
     Public Sub U08_MergeMovesTheLinkedRecordsToTheMainHeadingAndHistoryShowsIt()
         Dim heading = Unique("Badgers")
         Dim main = NewSubject("$a" & heading)
@@ -431,4 +443,5 @@ Public Class AuthorityJobTests
         Assert.Contains(Scalar("select authactdetail from lib_authaction where authactid=10"), history)
         worksheet.Close()
     End Sub
+
 End Class
