@@ -444,4 +444,16 @@ Public Class AuthorityJobTests
         worksheet.Close()
     End Sub
 
+    <Fact>
+    Public Sub U08_HistoryKeepsAnEntryWhoseOfficerIsNoLongerOnFile()
+        Dim id = NewSubject("$a" & Unique("Voles"))
+        ' An edit by an officer whose officer record has since been removed.
+        Call New Authority.FcProcess().HoldAuthHistory(id, "999999", "7")
+        Dim worksheet = OpenRecord(id)
+        Dim history As New List(Of String)
+        Dialogs.WithDialog(Of Authority.AuthFrmHistory)(Sub() Session.Raise(worksheet, "btnHistory_Click", Nothing, EventArgs.Empty),
+            Sub(h) history.AddRange(Grid(h, "dgvBibHistory").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value) & "|" & CStr(r.Cells(2).Value))))
+        Assert.Contains(Scalar("select authactdetail from lib_authaction where authactid=7") & "|999999", history)
+        worksheet.Close()
+    End Sub
 End Class
