@@ -46,15 +46,15 @@ Public Class AuthFrmIncomplete
                     ' The count text is converted implicitly to Integer, so a non-numeric or null
                     ' count throws here.
                     num = dr("count").ToString
-                    ' The "###,###" format groups thousands, so 1234 shows as "1,234". A count of
-                    ' 0 shows as an empty cell, not "0".
-                    dbvIncompleteType.Rows.Add(dr("typenameeng").ToString, num.ToString("###,###"), dr("typeid").ToString)
+                    ' The "#,##0" format groups thousands, so 1234 shows as "1,234", and a count
+                    ' of 0 shows as "0".
+                    dbvIncompleteType.Rows.Add(dr("typenameeng").ToString, num.ToString("#,##0"), dr("typeid").ToString)
                 Next
 
             Case "th"
                 For Each dr As DataRow In dt.Rows
                     num = dr("count").ToString
-                    dbvIncompleteType.Rows.Add(dr("typenamethai").ToString, num.ToString("###,###"), dr("typeid").ToString)
+                    dbvIncompleteType.Rows.Add(dr("typenamethai").ToString, num.ToString("#,##0"), dr("typeid").ToString)
                 Next
         End Select
 

@@ -42,7 +42,7 @@ Public NotInheritable Class FrmDash
         grpResult.Text = getMessage("ผลการสืบค้น")
 
         tslKeyword.Text = getMessage("สืบค้น") & ": "
-        tslResult.Text = getMessage("ผลการสืบค้น") & ": " & RowCount.ToString("###,###") & " " & getMessage("ระเบียน")
+        tslResult.Text = getMessage("ผลการสืบค้น") & ": " & RowCount.ToString("#,##0") & " " & getMessage("ระเบียน")
 
         ToolStripLabel1.Text = getMessage("แสดง")
         ToolStripLabel2.Text = getMessage("ระเบียน")
@@ -178,7 +178,7 @@ Public NotInheritable Class FrmDash
 
         ' Set before ShowSelectType so its guard lets the first page load.
         StartShowRecord = True
-        tslResult.Text = "ผลการสืบค้น: " & RowCount.ToString("###,###") & "รายการ"
+        tslResult.Text = "ผลการสืบค้น: " & RowCount.ToString("#,##0") & "รายการ"
         tslKeyword.Text = getMessage("สืบค้น") & ": " & dbvIncompleteType.CurrentRow.Cells("incompRec").Value.ToString
 
         ShowSelectType()
