@@ -335,10 +335,10 @@ Public Class AuthFrmOpenMARC
 
                     MARC_VARIABLETAG = MARC_VARIABLEINDEX.Substring(0, 3)
                     Select Case MARC_VARIABLETAG
-                        ' Tags are compared as strings, so every tag from "001" to "010" in
+                        ' Tags are compared as strings, so every tag from "001" to "009" in
                         ' character order lands here. These control fields have no indicators, so
                         ' the whole field data is stored and the indicators are left blank.
-                        Case "001" To "010" 'กลุ่มเลข และข้อมูลการเก็บ
+                        Case "001" To "009" 'กลุ่มเลข และข้อมูลการเก็บ
                             DT_TEMP_ACCESSORY.Rows.Add(AuthorityID, MARC_VARIABLETAG, "", "", MARC_Single_Record(field).ToString)
                         Case "150"
                             ' The first two characters of a data field are its indicators. The
