@@ -36,9 +36,10 @@ Partial Public Class FrmWorksheet
                     If Flag_915 = False Then Exit Sub
 
                     arrData = row.Cells("Content").Value.ToString.Split(CChar(SubfieldCode))
-                    ' Element 0 is the text before the first subfield code and is skipped. An
-                    ' empty element, from two codes in a row, makes Substring(0, 1) throw.
+                    ' Element 0 is the text before the first subfield code and is skipped, and so
+                    ' is an empty element, from two codes in a row or a code at the end.
                     For SbF As Integer = 1 To arrData.Length - 1
+                        If arrData(SbF) = "" Then Continue For
                         Select Case arrData(SbF).Substring(0, 1)
                             ' LangShort, LangCode and LinkID are reset per row, so a 915
                             ' missing one of these subfields inserts an empty value.
