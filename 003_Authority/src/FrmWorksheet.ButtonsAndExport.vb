@@ -624,6 +624,7 @@ Partial Public Class FrmWorksheet
 
                     arrData = row.Cells("Content").Value.ToString.Split(SubfieldCode)
                     For SbF As Integer = 1 To arrData.Length - 1
+                        If arrData(SbF) = "" Then Continue For
                         ' Here subfield 0 goes to LinkID and 2 goes to LangShort, the reverse of
                         ' the mapping LinkLanguage uses when saving.
                         Select Case arrData(SbF).Substring(0, 1).ToString
