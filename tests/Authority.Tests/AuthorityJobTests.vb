@@ -84,6 +84,16 @@ Public Class AuthorityJobTests
     End Sub
 
     <Fact>
+    Public Sub U01_DoubleClickingTheHeaderOfTheEmptyResultListOpensNothing()
+        Dim dash = Session.OpenFromMenu(menu, "mnuDashBoard")
+        Dim list = Grid(dash, "dgvSearchAuth")
+        Assert.Equal(0, list.Rows.Count)
+        Session.Raise(dash, "dgvSearchAuth_CellDoubleClick", list, New DataGridViewCellEventArgs(0, -1))
+        Assert.Same(dash, PublicVar.MainForm.ActiveMdiChild)
+        dash.Close()
+    End Sub
+
+    <Fact>
     Public Sub U02_NewRecordIsSavedFromTheWorksheetAndNeedsAMainTagFirst()
         Dim heading = Unique("Otters")
         Dim worksheet = Session.OpenFromMenu(menu, "mnuCreateAuth")
@@ -224,6 +234,38 @@ Public Class AuthorityJobTests
     End Sub
 
     <Fact>
+    Public Sub U02_AHeadingThatDiffersOnlyInCaseAndSpacesIsRefusedAsADuplicate()
+        Dim heading = Unique("Marsh Birds")
+        Dim id = NewSubject("$a" & heading)
+        Dim worksheet = Session.OpenFromMenu(menu, "mnuCreateAuth")
+        Combo(worksheet, "tscType").SelectedIndex = 2
+        Dim tags = Combo(worksheet, "tscTag")
+        tags.SelectedItem = tags.Items.Cast(Of String).Single(Function(t) t.StartsWith("150"))
+        AddTag(worksheet, "150", "$a" & heading.ToLower)
+        Session.Answering("OK", Sub() Session.Raise(worksheet, "btnSaveRecord_Click", Nothing, EventArgs.Empty))
+        Assert.Contains(Grid(worksheet, "dgvErrorList").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ErrorID").Value) = id AndAlso CStr(r.Cells("ErrorCode").Value) = "1ระเบียนซ้ำ")
+        Assert.Equal("0", Scalar("select count(*) from lib_authmain where authviewcatalog=:c", New SQLParam(":c", "$a" & heading.ToLower)))
+        worksheet.Close()
+    End Sub
+
+    <Fact>
+    Public Sub U02_AThaiRecordIsExportedAsAMarcRecordWhoseLengthsCountBytes()
+        Dim heading = Unique("นกแก้ว")
+        Dim id = NewSubject("$a" & heading)
+        Dim worksheet = OpenRecord(id)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath, id & ".mrc")
+        IO.File.Delete(file)
+        Session.Answering("OK", Sub() Session.Raise(worksheet, "btnExportMARC_Click", Nothing, EventArgs.Empty), file)
+        Dim bytes = IO.File.ReadAllBytes(file)
+        Assert.Equal(bytes.Length.ToString("00000"), Text.Encoding.ASCII.GetString(bytes, 0, 5))
+        Dim base = CInt(Text.Encoding.ASCII.GetString(bytes, 12, 5))
+        Dim directory = Text.Encoding.ASCII.GetString(bytes, 24, base - 24)
+        Dim entry = Enumerable.Range(0, directory.Length \ 12).Select(Function(i) directory.Substring(i * 12, 12)).Single(Function(d) d.StartsWith("150"))
+        Assert.Equal("  " & ChrW(31) & "a" & heading & ChrW(30), Text.Encoding.UTF8.GetString(bytes, base + CInt(entry.Substring(7, 5)), CInt(entry.Substring(3, 4))))
+        worksheet.Close()
+    End Sub
+
+    <Fact>
     Public Sub U03_SearchFindsHeadingsByWordsAndAsksForAKeyword()
         Dim heading = Unique("Hedgehogs")
         Dim id = NewSubject("$a" & heading & "$xFood")
@@ -272,6 +314,33 @@ Public Class AuthorityJobTests
         Assert.Equal(cate.Cells("cate_id").Value, Scalar("select cateid from lib_authcategroup where categrpid=:g", New SQLParam(":g", groupID)))
         Assert.Equal(id, Scalar("select authid from lib_authlinkcate where categrpid=:g", New SQLParam(":g", groupID)))
         Assert.Equal(id, CStr(Grid(tree, "dgvSubject").Rows(0).Cells(1).Value))
+        tree.Close()
+    End Sub
+
+    <Fact>
+    Public Sub U04_ASubcategoryMayBeNamedAsOneOfAnotherCategory()
+        Dim group = Unique("Reptiles")
+        Dim tree = Session.OpenFromMenu(menu, "mnuCategory")
+        Dim cates = Grid(tree, "dgvCategory")
+        For Each name In {Unique("Zoo"), Unique("Farm")}
+            Dim cateName = name
+            Dialogs.WithDialog(Of Authority.FrmManageCate)(Sub() Session.Raise(tree, "tsbNewCate_Click", Nothing, EventArgs.Empty),
+                Sub(d)
+                    Session.Find(Of TextBox)(d, "txtCateNameThai").Text = cateName
+                    Session.Raise(d, "btnOK_Click", Nothing, EventArgs.Empty)
+                End Sub)
+            Dim cate = cates.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("cate_name").Value) = cateName)
+            Click(tree, "dgvCategory_CellClick", cates, "cate_name", cate.Index)
+            Dim asked As New List(Of String)
+            Dialogs.WithDialog(Of Authority.FrmManageSubCate)(Sub() Session.Raise(tree, "tsbNewSubCate_Click", Nothing, EventArgs.Empty),
+                Sub(d)
+                    Session.Find(Of TextBox)(d, "txtCateGrpNameThai").Text = group
+                    asked.AddRange(Session.Answering("OK", Sub() Session.Raise(d, "btnOK_Click", Nothing, EventArgs.Empty)))
+                End Sub)
+            Assert.Empty(asked)
+            Assert.Equal(group, CStr(Grid(tree, "dgvGroup").Rows(0).Cells("group_name").Value))
+        Next
+        Assert.Equal("2", Scalar("select count(distinct cateid) from lib_authcategroup where categrpnamethai=:g", New SQLParam(":g", group)))
         tree.Close()
     End Sub
 
