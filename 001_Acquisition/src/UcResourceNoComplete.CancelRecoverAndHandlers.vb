@@ -468,7 +468,7 @@ Partial Public Class UcResourceNoComplete
                         Comm.Parameters.Clear()
 
                         '3)   add new record to histtable(4,newacqitem,date,time,user,'')
-                        strSQL = "SELECT MAX(ACQITEMID) as ACQITEMID FROM LIB_ACQITEM"
+                        strSQL = "SELECT lib_acqitem_seq.currval as ACQITEMID FROM dual"
                         Comm.CommandText = strSQL
                         dr = Comm.ExecuteReader()
                         If dr.HasRows Then
