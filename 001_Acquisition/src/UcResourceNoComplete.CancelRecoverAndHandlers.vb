@@ -363,6 +363,7 @@ Partial Public Class UcResourceNoComplete
         Dim ServerTimeArr() As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" "c)
 
         Dim bibid As String = ""
+        Dim bibidList As New ArrayList
         Dim acqbibid As String = ""
         Dim LANGCODE As String = "tha"
 
@@ -512,13 +513,17 @@ Partial Public Class UcResourceNoComplete
                             Comm.Parameters.Clear()
 
                         End If
+                        ' addItem may fill an empty bibid, so the id is kept after it.
+                        If Not bibidList.Contains(bibid) Then bibidList.Add(bibid)
                     End If
                 Next
                 Trans.Commit()
                 DbExecute.CloseConn(Conn)
-                ' Runs after Commit, so the index is only touched for data that was saved. Only
-                ' the bibid of the last item in the loop reaches it.
-                objItem.Add_Index(bibid)
+                ' Runs after Commit, so the index is only touched for data that was saved. Each
+                ' bibid met in the loop is indexed once.
+                For Each b As String In bibidList
+                    objItem.Add_Index(b)
+                Next
                 Return True
             Catch ex As Exception
                 Trans.Rollback()
