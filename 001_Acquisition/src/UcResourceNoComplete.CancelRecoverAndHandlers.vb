@@ -592,10 +592,12 @@ Partial Public Class UcResourceNoComplete
     End Sub
 
     ''' <summary>
-    ''' Toggles the current row's check box on any click in the grid.
+    ''' Toggles the current row's check box on a click in a cell; a click on a header or an empty
+    ''' part of the grid leaves it.
     ''' </summary>
     Private Sub dgvSuggestion_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvSuggestion.Click
-        If dgvSuggestion.RowCount > 0 Then
+        Dim pt As Point = dgvSuggestion.PointToClient(Control.MousePosition)
+        If dgvSuggestion.RowCount > 0 AndAlso dgvSuggestion.HitTest(pt.X, pt.Y).Type = DataGridViewHitTestType.Cell Then
             If CBool(dgvSuggestion.CurrentRow.Cells("ColCheck").Value) Then
                 dgvSuggestion.CurrentRow.Cells("ColCheck").Value = False
             Else
