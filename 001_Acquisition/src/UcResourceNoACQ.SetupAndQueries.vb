@@ -314,7 +314,8 @@ Partial Public Class UcResourceNoACQ
     End Sub
 
     Private Sub dgvSuggestion_Click(ByVal sender As Object, ByVal e As EventArgs) Handles dgvSuggestion.Click
-        If dgvSuggestion.CurrentRow IsNot Nothing Then dgvSuggestion.CurrentRow.Cells("ColCheck").Value = Not CBool(dgvSuggestion.CurrentRow.Cells("ColCheck").Value)
+        Dim pt As Point = dgvSuggestion.PointToClient(Control.MousePosition)
+        If dgvSuggestion.CurrentRow IsNot Nothing AndAlso dgvSuggestion.HitTest(pt.X, pt.Y).Type = DataGridViewHitTestType.Cell Then dgvSuggestion.CurrentRow.Cells("ColCheck").Value = Not CBool(dgvSuggestion.CurrentRow.Cells("ColCheck").Value)
     End Sub
 
     Private Sub ckbAll_MouseCaptureChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ckbAll.Click

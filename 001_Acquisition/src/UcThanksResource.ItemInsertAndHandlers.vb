@@ -464,7 +464,8 @@ Partial Public Class UcThanksResource
     End Sub
 
     Private Sub dgvSuggestion_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvSuggestion.Click
-        If dgvSuggestion.RowCount > 0 Then
+        Dim pt As Point = dgvSuggestion.PointToClient(Control.MousePosition)
+        If dgvSuggestion.RowCount > 0 AndAlso dgvSuggestion.HitTest(pt.X, pt.Y).Type = DataGridViewHitTestType.Cell Then
             If CBool(dgvSuggestion.CurrentRow.Cells("ColCheck").Value) Then
                 dgvSuggestion.CurrentRow.Cells("ColCheck").Value = (False)
             Else
