@@ -89,6 +89,7 @@ Partial Public Class UcThanksResource
                 Return False
             Finally
                 db.CloseConn(cn)
+                Me.Cursor = Cursors.Default
             End Try
         End If
         Me.Cursor = Cursors.Default
