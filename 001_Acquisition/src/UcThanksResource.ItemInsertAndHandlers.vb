@@ -233,13 +233,13 @@ Partial Public Class UcThanksResource
                         title = dtQTY.Rows(ix).Item("SGTITLE").ToString()
                         author = dtQTY.Rows(ix).Item("SGAUTHOR").ToString()
                         isbn = dtQTY.Rows(ix).Item("SGISBN").ToString()
+                        year = dtQTY.Rows(ix).Item("SGYEAR").ToString()
+                        edit = dtQTY.Rows(ix).Item("SGEDITION").ToString()
                         'นำไปตรวจสอบทรัพยากรซ้ำอีกครั้ง trnAcqSuggestion
                         objSuggestion.CheckRepeat(objClass.ReTextToInsert(title), objClass.ReTextToInsert(author), objClass.ReTextToInsert(isbn), year, objClass.ReTextToInsert(edit), "")
                         newbibid = objSuggestion._BIBID
                         newacqbibid = objSuggestion._ACQBIBID
 
-                        year = dtQTY.Rows(ix).Item("SGYEAR").ToString()
-                        edit = dtQTY.Rows(ix).Item("SGEDITION").ToString()
                         publisher = dtQTY.Rows(ix).Item("SGPUBLISHER").ToString()
                         langcode = dtQTY.Rows(ix).Item("LANGCODE").ToString()
                         If langcode = "" Then
