@@ -286,6 +286,7 @@ Partial Public Class UcThanksResource
                             strSQL &= ",:pREPEATNOTE"
 
                             strSQL &= ")"
+                            strSQL &= " RETURNING ACQBIBID INTO :pNEWACQBIBID"
                             cmd.CommandText = strSQL
                             cmd.Parameters.Clear()
                             cmd.Parameters.Add("pMATTYPEID", matid)
@@ -295,17 +296,13 @@ Partial Public Class UcThanksResource
                             cmd.Parameters.Add("pPRIOID", prioid)
                             cmd.Parameters.Add("pPATRONID", suggestuserid)
                             cmd.Parameters.Add("pREPEATNOTE", objSuggestion._RepeatNote)
+                            Dim pNewAcqBib As New OracleClient.OracleParameter("pNEWACQBIBID", OracleClient.OracleDbType.Varchar2, 64)
+                            pNewAcqBib.Direction = System.Data.ParameterDirection.Output
+                            cmd.Parameters.Add(pNewAcqBib)
                             cmd.ExecuteNonQuery()
-                            cmd.Parameters.Clear()
                             ' ต้องใช้ newacqbibid จาก LIB_ACQBIB
-                            strSQL = "SELECT MAX(ACQBIBID) as ACQBIBID FROM LIB_ACQBIB"
-                            cmd.CommandText = strSQL
-                            dr = cmd.ExecuteReader
-                            If dr.HasRows = True Then
-                                dr.Read()
-                                acqbibid = dr("ACQBIBID").ToString
-                            End If
-                            dr.Close()
+                            acqbibid = pNewAcqBib.Value.ToString
+                            cmd.Parameters.Clear()
                         Else
                             acqbibid = newacqbibid
                         End If
