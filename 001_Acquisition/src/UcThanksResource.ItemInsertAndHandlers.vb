@@ -345,17 +345,14 @@ Partial Public Class UcThanksResource
                             End If
                             strSQL &= ",'" & suppliername & "'"
                             strSQL &= ")"
+                            strSQL &= " RETURNING ACQITEMID INTO :pNEWACQITEMID"
+                            Dim pNewAcqItem As New OracleClient.OracleParameter("pNEWACQITEMID", OracleClient.OracleDbType.Varchar2, 64)
+                            pNewAcqItem.Direction = System.Data.ParameterDirection.Output
+                            cmd.Parameters.Add(pNewAcqItem)
                             cmd.CommandText = strSQL
                             cmd.ExecuteNonQuery()
+                            acqitemid = pNewAcqItem.Value.ToString
                             cmd.Parameters.Clear()
-                            strSQL = "SELECT MAX(ACQITEMID) as ACQITEMID FROM LIB_ACQITEM"
-                            cmd.CommandText = strSQL
-                            dr = cmd.ExecuteReader
-                            If dr.HasRows = True Then
-                                dr.Read()
-                                acqitemid = dr("ACQITEMID").ToString
-                            End If
-                            dr.Close()
 
                             'บันทึก ประวัติ
                             strSQL = objResource.Insert_ResourceHistory(acqitemid, itemstatus, cmpsgid)
