@@ -208,6 +208,7 @@ Partial Public Class UcThanksResource
         Dim Netprice As String = ""
         Dim discount As String = ""
         Dim cmpsgid As String = ""
+        Dim indexBibids As New List(Of String)
 
         Dim cn As New OracleClient.OracleConnection '************LIB_ACQITEM
         Dim db As New BelsaVik.Database.DbExecute
@@ -393,6 +394,7 @@ Partial Public Class UcThanksResource
 
                             End If
                         Next
+                        If Not indexBibids.Contains(newbibid) Then indexBibids.Add(newbibid)
                     Next
 
                 End If
@@ -401,7 +403,9 @@ Partial Public Class UcThanksResource
                 db.CloseConn(cn)
 
 
-                objItem.Add_Index(newbibid)
+                For Each idxBibid As String In indexBibids
+                    objItem.Add_Index(idxBibid)
+                Next
                 Return True
             Catch ex As Exception
                 OraTran.Rollback()
