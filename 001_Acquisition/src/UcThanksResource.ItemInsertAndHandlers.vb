@@ -454,10 +454,10 @@ Partial Public Class UcThanksResource
         Dim p As Point = Me.PointToClient(MousePosition)
 
         If dgvSuggestion.Columns(e.ColumnIndex).Name = "ColPic" Then
-            If dgvSuggestion.CurrentRow.Cells("ColComplete").Value.ToString = "No" Then
-                ToolTip1.Show("ข้อมูลทรัพยากรไม่สมบูรณ์" & vbNewLine & dgvSuggestion.CurrentRow.Cells("ColCompleteComment").Value.ToString, Me, p, 1000)
-            ElseIf dgvSuggestion.CurrentRow.Cells("ColComplete").Value.ToString = "Yes" Then
-                ToolTip1.Show("ข้อมูลทรัพยากรสมบูรณ์" & vbNewLine & dgvSuggestion.CurrentRow.Cells("ColCompleteComment").Value.ToString, Me, p, 1000)
+            If dgvSuggestion.Rows(e.RowIndex).Cells("ColComplete").Value.ToString = "No" Then
+                ToolTip1.Show("ข้อมูลทรัพยากรไม่สมบูรณ์" & vbNewLine & dgvSuggestion.Rows(e.RowIndex).Cells("ColCompleteComment").Value.ToString, Me, p, 1000)
+            ElseIf dgvSuggestion.Rows(e.RowIndex).Cells("ColComplete").Value.ToString = "Yes" Then
+                ToolTip1.Show("ข้อมูลทรัพยากรสมบูรณ์" & vbNewLine & dgvSuggestion.Rows(e.RowIndex).Cells("ColCompleteComment").Value.ToString, Me, p, 1000)
             End If
         End If
     End Sub
