@@ -494,7 +494,7 @@ Partial Public Class UcThanksResource
                     Exit For
                 End If
             Next
-            If ckbAll.Checked Then
+            If ckbVendor.Checked Then
                 For ix As Integer = 0 To dgvSuggestion.RowCount - 1
                     If dgvSuggestion.Rows(ix).Cells("ColPUBLISHERID").Value.ToString = SelectDoner Then
                         dgvSuggestion.Rows(ix).Cells(0).Value = True
