@@ -47,7 +47,7 @@ Partial Public Class UcThanksResource
 
                         ' Commas and dots are stripped before the value is stored, so "1,200"
                         ' becomes "1200"; the zero check further down sees the stripped value.
-                        objBook.QUANTITY = Replace(Replace(uPanel.txtQuantity.Text, ",", ""), ".", "")
+                        objBook.QUANTITY = Val(Replace(Replace(uPanel.txtQuantity.Text, ",", ""), ".", ""))
                         objBook.REASON = uPanel.txtReason.Text
                         objBook.LOCATIONID = BelsaVik.Library.LibConfig.LocationID
                         objBook.MATTYPEID = cmbMatType.SelectedValue.ToString
@@ -149,7 +149,7 @@ Partial Public Class UcThanksResource
                         objMedia.LANGCODE = uPanel.cmbLanguage.SelectedValue.ToString
                         objMedia.PRIOID = uPanel.cmbPriority.SelectedValue.ToString
 
-                        objMedia.QUANTITY = Replace(Replace(uPanel.txtQuantity.Text, ",", ""), ".", "")
+                        objMedia.QUANTITY = Val(Replace(Replace(uPanel.txtQuantity.Text, ",", ""), ".", ""))
                         objMedia.REASON = uPanel.txtReason.Text
                         objMedia.LOCATIONID = BelsaVik.Library.LibConfig.LocationID
                         objMedia.MATTYPEID = cmbMatType.SelectedValue.ToString
@@ -234,7 +234,7 @@ Partial Public Class UcThanksResource
                         objMedia.LANGCODE = uPanel.cmbLanguage.SelectedValue.ToString
                         objMedia.PRIOID = uPanel.cmbPriority.SelectedValue.ToString
 
-                        objMedia.QUANTITY = Replace(Replace(uPanel.txtQuantity.Text, ",", ""), ".", "")
+                        objMedia.QUANTITY = Val(Replace(Replace(uPanel.txtQuantity.Text, ",", ""), ".", ""))
                         objMedia.REASON = uPanel.txtReason.Text
                         objMedia.LOCATIONID = BelsaVik.Library.LibConfig.LocationID
                         objMedia.MATTYPEID = cmbMatType.SelectedValue.ToString
