@@ -322,6 +322,7 @@ Partial Public Class UcThanksResource
 
         Dim result As DialogResult
         result = oForm.ShowDialog()
+        oForm.Dispose()
         If result = Windows.Forms.DialogResult.OK Then
             ' Unlike the refresh after a save, this reload passes the officer's location instead
             ' of "9999".
@@ -346,6 +347,7 @@ Partial Public Class UcThanksResource
 
         Dim result As DialogResult
         result = oFrmExport.ShowDialog
+        oFrmExport.Dispose()
         If result = Windows.Forms.DialogResult.OK Then
 
         End If
