@@ -412,11 +412,11 @@ Partial Public Class UcThanksResource
 
 
                     Try
+                        ' The panel is cleared before Dispose so the control being disposed is
+                        ' no longer hosted. This happens on every change, so only the new
+                        ' control remains in the panel.
+                        pnlDetail.Controls.Clear()
                         If Not objBook Is Nothing Then
-                            ' The panel is cleared before Dispose so the control being disposed is
-                            ' no longer hosted. This happens only when a control of the same kind
-                            ' already exists.
-                            pnlDetail.Controls.Clear()
                             objBook.Dispose()
                         End If
                         objBook = New UcBook("view")
@@ -431,8 +431,8 @@ Partial Public Class UcThanksResource
 
                 Case "4"
                     Try
+                        pnlDetail.Controls.Clear()
                         If Not objMap Is Nothing Then
-                            pnlDetail.Controls.Clear()
                             objMap.Dispose()
                         End If
                         objMap = New UcCMPMap("view")
@@ -447,8 +447,8 @@ Partial Public Class UcThanksResource
                 Case "3", "5", "6", "7"
 
                     Try
+                        pnlDetail.Controls.Clear()
                         If Not objMedia Is Nothing Then
-                            pnlDetail.Controls.Clear()
                             objMedia.Dispose()
                         End If
                         objMedia = New UcCMPMedia("view")
