@@ -419,7 +419,7 @@ Partial Public Class UcThanksResource
                         If Not objBook Is Nothing Then
                             objBook.Dispose()
                         End If
-                        objBook = New UcBook("view")
+                        objBook = New UcCMPBook("view")
                         ' The panel takes the new control's design size before docking, so the
                         ' split layout fits the chosen material.
                         pnlDetail.Size = objBook.Size
