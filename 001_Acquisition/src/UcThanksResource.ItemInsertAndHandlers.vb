@@ -102,8 +102,8 @@ Partial Public Class UcThanksResource
         Select Case CInt(cmbMatType.SelectedValue.ToString)
             Case 1
                 Try
+                    pnlDetail.Controls.Clear()
                     If objBook Is Nothing = False Then
-                        pnlDetail.Controls.Clear()
                         objBook.Dispose()
                     End If
                     Select Case mode
@@ -122,8 +122,8 @@ Partial Public Class UcThanksResource
                 End Try
             Case 4
                 Try
+                    pnlDetail.Controls.Clear()
                     If objMap Is Nothing = False Then
-                        pnlDetail.Controls.Clear()
                         objMap.Dispose()
                     End If
                     Select Case mode
@@ -142,8 +142,8 @@ Partial Public Class UcThanksResource
                 End Try
             Case 3, 5, 6, 7
                 Try
+                    pnlDetail.Controls.Clear()
                     If objMedia Is Nothing = False Then
-                        pnlDetail.Controls.Clear()
                         objMedia.Dispose()
                     End If
                     Select Case mode
