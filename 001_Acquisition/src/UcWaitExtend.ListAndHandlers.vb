@@ -128,10 +128,9 @@ Partial Public Class UcWaitExtend
                     SelectValue(cmbPublisher, dr("publisherid").ToString)
                     SelectValue(cmbLanguage, dr("langcode").ToString)
                     SelectValue(cmbPriority, dr("PRIOID").ToString)
-                    ' A blank price, net price or fee makes CDbl throw. The catch then shows the
-                    ' error, and the fields not yet reached keep the previous title's values.
-                    txtPrice.Text = CDbl(dr("price").ToString).ToString("#,##0.00")
-                    txtNetprice.Text = CDbl(dr("netprice").ToString).ToString("#,##0.00")
+                    ' A blank price, net price or fee is shown as 0, as the grid loader does.
+                    txtPrice.Text = CDbl(If(dr("price").ToString = "", "0", dr("price").ToString)).ToString("#,##0.00")
+                    txtNetprice.Text = CDbl(If(dr("netprice").ToString = "", "0", dr("netprice").ToString)).ToString("#,##0.00")
                     txtReason.Text = dr("reason").ToString
 
                     txtApprover.Text = objClass.GetUserNameByMemberid(dr("PATRONID").ToString)
@@ -142,7 +141,7 @@ Partial Public Class UcWaitExtend
                     txtYear.Text = dr("startyear").ToString
                     txtNumyear.Text = dr("numyear").ToString
                     txtStartIssue.Text = dr("startissue").ToString
-                    txtFee.Text = CDbl(dr("fee").ToString).ToString("#,##0.00")
+                    txtFee.Text = CDbl(If(dr("fee").ToString = "", "0", dr("fee").ToString)).ToString("#,##0.00")
                     txtVendor.Text = objAcqSrl.GetVendorName(dr("svdid").ToString)
                     txtMemberno.Text = dr("memberno").ToString
                     Dim memberflag As String = ""
