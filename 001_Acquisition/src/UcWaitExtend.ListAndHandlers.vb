@@ -343,10 +343,10 @@ Partial Public Class UcWaitExtend
     End Sub
 
     Private Sub tsbEditDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbEditDetail.Click
-        editmode = True
         If dgvSuggestion.Rows.Count = 0 Then
             Exit Sub
         Else
+            editmode = True
             SplitContainer1.Panel2Collapsed = False
             Load_Detail()
             ' This runs after Load_Detail, so it replaces the material type that was just loaded
