@@ -348,10 +348,10 @@ Partial Public Class UcWaitExtend
         Else
             editmode = True
             SplitContainer1.Panel2Collapsed = False
-            Load_Detail()
-            ' This runs after Load_Detail, so it replaces the material type that was just loaded
-            ' with the first list entry.
+            ' This runs before Load_Detail, so the loaded material type replaces the first list
+            ' entry.
             cmbMatType.SelectedIndex = 0
+            Load_Detail()
 
             ClearControl(GlobalVar.EditMode.Edit)
 
