@@ -402,20 +402,21 @@ Partial Public Class UcWaitExtend
             Exit Sub
         End If
         Select_List()
-        ' List is used only to check that something is selected. The document and the update below
-        ' use ACQBIBID, which is set from the current row when the selection changes.
+        ' List holds the checked rows. The document and the update below use the ACQBIBID of the
+        ' first checked row.
         If List.Count = 0 Then
             MessageBox.Show(MessageLanguage.getMessage(Me.GetType(), "เลือกรายการที่ต้องการออกใบต่ออายุสมาชิก"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
         Else
             Dim docData As New DataTable
+            Dim printId As String = List(0).ToString
 
             ' The culture setting picks the English or Thai renewal template. Any culture other
             ' than "en" gets the Thai one.
             If LocalSettings.Default.SysCulture.ToString = "en" Then
-                docData = objDoc.GetDocument("journalrenew", "journalrenew-EN", True, ACQBIBID, "", CInt(status), "", acqSort.Defaultvalue)
+                docData = objDoc.GetDocument("journalrenew", "journalrenew-EN", True, printId, "", CInt(status), "", acqSort.Defaultvalue)
             Else
-                docData = objDoc.GetDocument("journalrenew", "journalrenew-TH", True, ACQBIBID, "", CInt(status), "", acqSort.Defaultvalue)
+                docData = objDoc.GetDocument("journalrenew", "journalrenew-TH", True, printId, "", CInt(status), "", acqSort.Defaultvalue)
             End If
             Dim showDoc As New FrmShowDocument(docData, FrmShowDocument.Doc.JExtend)
             ' The item is marked as sent only if the user confirms the document dialog with OK.
@@ -428,7 +429,7 @@ Partial Public Class UcWaitExtend
                     strSQL &= " from lib_acqitem i,lib_acqbib b"
                     strSQL &= " where i.acqbibid=b.acqbibid"
                     ' CLng makes a non-numeric id throw before the id is put into the SQL text.
-                    strSQL &= " and i.acqbibid=" & CLng(ACQBIBID)
+                    strSQL &= " and i.acqbibid=" & CLng(printId)
                     srlid = ""
                     srlid = objExec.GetResult(strSQL)
                     strSQL = "update lib_acqitem set processid=905,SRLSTATUS=4"
