@@ -300,6 +300,41 @@ Public Class RollBackTypePolicyMailSerialTests
     End Sub
 
     <Fact>
+    Public Sub A26_RenewalLetterPrintedForTheTickedSerialNotTheCurrentRow()
+        ' Two copies of the seeded journal (900), renewed, wait for their renewal letter (904).
+        Dim copies As New Dictionary(Of String, String) From {
+            {"lib_acqbib", "acqbibid = {0}"}, {"lib_acqitem", "acqbibid = {0}, acqitemid = {0}, processid = 904"},
+            {"lib_acqsrlregister", "acqbibid = {0}, acqitemid = {0}, regid = {0}, isfirstregis = 2, paytypeid = 0"}, {"lib_acqsrlsubscription", "regid = {0}, scrpid = {0}"}}
+        For Each id In {"991", "992"}
+            For Each c In copies
+                db.Execute("create table t26 as select * from " & c.Key & If(c.Key = "lib_acqsrlsubscription", " where scrpid = 900", " where acqbibid = 900"))
+                db.Execute("update t26 set " & String.Format(c.Value, id))
+                db.Execute("insert into " & c.Key & " select * from t26")
+                db.Execute("drop table t26")
+            Next
+        Next
+        Try
+            Dim form = Open("srlExtend")
+            Field(Of TabControl)(form, "TabControl1").SelectedIndex = 1
+            Dim waiting = Inner(Of Global.Acquisition.UcWaitExtend)(form)
+            Dim letters = Field(Of DataGridView)(waiting, "dgvSuggestion")
+            Dim rowOf = Function(id As String) letters.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ColACQBIBID").Value) = id)
+            ' 991 ticked, then the current row moved on to 992, as the arrow keys move it.
+            rowOf("991").Cells(0).Value = True
+            letters.CurrentCell = rowOf("992").Cells("ColitemTitle")
+            Dim asked = Run("OK", Sub() Session.Raise(waiting, "tsbPrint_Click", Nothing, EventArgs.Empty))
+            form.Close()
+            Assert.True(Scalar("select processid from lib_acqitem where acqitemid = 991") = "905", String.Join(" | ", asked))
+            Assert.Equal("904", Scalar("select processid from lib_acqitem where acqitemid = 992"))
+        Finally
+            db.Execute("delete from lib_acqsrlsubscription where regid in (991, 992)")
+            For Each t In {"lib_acqsrlregister", "lib_acqitem", "lib_acqbib"}
+                db.Execute("delete from " & t & " where acqbibid in (991, 992)")
+            Next
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub A06_OnlyTheLatestEditIsRolledBack()
         db.Execute("insert into lib_acqrecord (acqreccode, acqrecstatusid, acqrectypeid, title, budgetid, unitid, completeflag, coverprice, netprice, quantity, langcode, createdate, createtime, createofficer, locationid, prioid, processid) values ('R-ORDER', 1, 1, 'ลำดับการแก้ไข', 1, 1, '1', 100, 100, 1, 'tha', '25691201', '0900', '1', 1, 3, 1)")
         Dim id = Scalar("select max(acqrecid) from lib_acqrecord")
