@@ -421,6 +421,7 @@ Partial Public Class frmFastAcqNew
                             For Each dgr As DataGridViewRow In dgvProcurement.Rows
                                 If dgr.Cells(ColACQID.Name).Value.ToString.Equals(barr) Then
                                     dgvProcurement.Rows.RemoveAt(dgr.Index)
+                                    Exit For
                                 End If
                             Next
                             For Each dr As DataRow In dt.Rows
