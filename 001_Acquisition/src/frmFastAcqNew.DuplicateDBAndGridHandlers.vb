@@ -43,7 +43,7 @@ Partial Public Class frmFastAcqNew
             ' Nothing, and ToString then throws.
             If Check_PreCat(dr("ACQRECTYPEID").ToString).ToString = "1" Then
                 dupList2 = acqRecord.Duplicatecheck(dr("TITLE").ToString, dr("AUTHOR").ToString, dr("ISBNISSN").ToString)
-                If dupList2.Count = 0 Or dupList2 Is Nothing Then
+                If dupList2 Is Nothing OrElse dupList2.Count = 0 Then
                     dr("DupDBFlag") = "0"
                 Else
                     dr("DupDBFlag") = "1"
@@ -375,7 +375,7 @@ Partial Public Class frmFastAcqNew
                 ' and the matching dt row are kept in step.
                 If _TypePre = "1" Then
                     dupList1 = acqRecord.Duplicatecheck(Tdup, Adup, ISNdup, _TypeDup)
-                    If dupList1.Count = 0 Or dupList1 Is Nothing Then
+                    If dupList1 Is Nothing OrElse dupList1.Count = 0 Then
                         dbappliedresult = False
                         .Cells(ColDuplicateFlagDB.Name).Value = "0"
                         .Cells(ColDuplicateDBPic.Name).Value = ImgDup
