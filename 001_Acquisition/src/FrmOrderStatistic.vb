@@ -52,6 +52,11 @@ Public Class FrmOrderStatistic
             dt = objDb.GetRows(strSQL)
             Dim dr As DataRow
             If dt Is Nothing OrElse dt.Rows.Count = 0 Then
+                If dt Is Nothing Then
+                    dt = New DataTable
+                    dt.Columns.Add("upid")
+                    dt.Columns.Add("UNITNAMETHAI")
+                End If
                 dr = dt.NewRow()
                 dr("upid") = "9999"
                 dr("UNITNAMETHAI") = getMessage("[ทั้งหมด]")
@@ -87,6 +92,10 @@ Public Class FrmOrderStatistic
             dt = objDb.GetRows(strSQL)
             Dim dr As DataRow
             If dt Is Nothing OrElse dt.Rows.Count = 0 Then
+                If dt Is Nothing Then
+                    dt = New DataTable
+                    dt.Columns.Add("year")
+                End If
                 dr = dt.NewRow()
                 dr("year") = getMessage("[ทั้งหมด]")
                 dt.Rows.Add(dr)

@@ -50,6 +50,11 @@ Public Class UcReceiptOther
             dt = db.GetRows(strSQL)
             Dim ndr As DataRow
             If dt Is Nothing OrElse dt.Rows.Count = 0 Then
+                If dt Is Nothing Then
+                    dt = New DataTable
+                    dt.Columns.Add("UPID")
+                    dt.Columns.Add("UNITNAME")
+                End If
                 ndr = dt.NewRow
                 ' The "9999" row stands for all budget units and matches the default upid of
                 ' Query_OtherExamine, which then adds no unit filter.
