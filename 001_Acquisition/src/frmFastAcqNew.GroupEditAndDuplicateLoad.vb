@@ -427,6 +427,7 @@ Partial Public Class frmFastAcqNew
                             For Each dr As DataRow In dt.Rows
                                 If dr("ACQRECID").ToString = barr Then
                                     dr.Delete()
+                                    Exit For
                                 End If
                             Next
                             ' AcceptChanges makes the deletions final, so deleted rows no longer
