@@ -144,6 +144,44 @@ Public Class WorklistGiftsThanksTests
         Assert.True(titles.SequenceEqual({"Process and Vendor Management"}), String.Join(" | ", made.Concat(asked).Concat(titles)))
     End Sub
 
+    <Fact>
+    Public Sub A04_WorklistFilteredByAnIsbnTypedWithHyphens()
+        Dim form = Open("FastACQDash")
+        Run("OK", Sub() Session.Raise(form, "tsNew_Click", Nothing, EventArgs.Empty),
+            New Dictionary(Of String, Action(Of Form)) From {{"DlgCreateRecord", NewRecord("ภูมิศาสตร์ลุ่มน้ำโขง", "978-974-000-007-3", "1")}, {"DlgSelectBudgetUnit", UnitOne}})
+        Dim filter = New Dictionary(Of String, Action(Of Form)) From {{"DlgFilterSearch", Sub(d)
+                                                                                             Session.Find(Of TextBox)(d, "tbISN").Text = "978-974-000-007-3"
+                                                                                             Session.Raise(d, "btFilterSearch_Click", Nothing, EventArgs.Empty)
+                                                                                         End Sub}}
+        Dim asked = Run("OK", Sub() Session.Raise(form, "tsbSort_Click", Nothing, EventArgs.Empty), filter)
+        Dim grid = Field(Of DataGridView)(form, "dgvProcurement")
+        Dim titles = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("ColTitle").Value)).ToList
+        Session.Raise(form, "tsbRefresh_Click", Nothing, EventArgs.Empty)
+        form.Close()
+        Assert.True(titles.SequenceEqual({"ภูมิศาสตร์ลุ่มน้ำโขง"}), String.Join(" | ", asked.Concat(titles)))
+    End Sub
+
+    <Fact>
+    Public Sub A04_TwoWorklistTitlesRejectedTogetherLeaveTheWorklist()
+        Dim form = Open("FastACQDash")
+        Dim titles = {"ผ้าทอมือสกลนคร", "เครื่องปั้นดินเผาบ้านเชียง"}
+        For i = 0 To 1
+            Dim title = titles(i)
+            Run("OK", Sub() Session.Raise(form, "tsNew_Click", Nothing, EventArgs.Empty),
+                New Dictionary(Of String, Action(Of Form)) From {{"DlgCreateRecord", NewRecord(title, "978974000008" & i, "1")}, {"DlgSelectBudgetUnit", UnitOne}})
+        Next
+        Dim grid = Field(Of DataGridView)(form, "dgvProcurement")
+        For Each r As DataGridViewRow In grid.Rows
+            r.Cells("ColCheck").Value = If(titles.Contains(CStr(r.Cells("ColTitle").Value)), "True", "False")
+        Next
+        Dim asked = Run("Yes", Sub() Session.Raise(form, "tsbGroble_Click", Field(Of ToolStripButton)(form, "tsReject"), EventArgs.Empty))
+        Dim left = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("ColTitle").Value)).Where(Function(t) titles.Contains(t)).ToList
+        form.Close()
+        Assert.Equal({"Confirm Reject?", "Reject เรียบร้อย"}, asked)
+        Assert.Empty(left)
+        Assert.Equal("2", Scalar("select count(*) from lib_acqrecord where title in ('ผ้าทอมือสกลนคร', 'เครื่องปั้นดินเผาบ้านเชียง') and acqrecstatusid = '0'"))
+    End Sub
+
     ''' <summary>Fills the gift dialog's book with the title from donor 3; its first Save has no donor.</summary>
     Private Shared Function NewGift(title As String) As Action(Of Form)
         Return Sub(d)
