@@ -646,7 +646,7 @@ Public Class UcComplimentReceipt
                 If Not IsNumeric(txtPage.Text) OrElse CInt(txtPage.Text) < 1 Then Exit Sub
                 Me.Cursor = Cursors.WaitCursor
                 ' The page box is 1-based and Load_CMPDocument takes a 0-based page.
-                Load_CMPDocument(CInt(txtPage.Text) - 1, False)
+                Load_CMPDocument(CInt(txtPage.Text) - 1, searchMode)
                 Me.Cursor = Cursors.Default
         End Select
     End Sub
