@@ -128,6 +128,7 @@ Partial Public Class UcComplimentResource
         Dim frm As New FrmExportItem(dt)
         If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        frm.Dispose()
         Me.Cursor = Cursors.Default
     End Sub
 
