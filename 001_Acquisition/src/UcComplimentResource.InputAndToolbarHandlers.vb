@@ -140,6 +140,7 @@ Partial Public Class UcComplimentResource
             Query_CMP(status, SGType, "", objClass.GetOfficerLocation(Member.Users.UserID), "9999", 999, "")
             Load_ComplimentItem(0)
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub txtPage_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPage.KeyDown
