@@ -199,8 +199,8 @@ Partial Public Class UcComplimentResource
                     End Try
                 Case "4"
                     Try
+                        pnlDetail.Controls.Clear()
                         If objMap IsNot Nothing Then
-                            pnlDetail.Controls.Clear()
                             objMap.Dispose()
                         End If
                         objMap = New UcCMPMap("view")
