@@ -212,8 +212,8 @@ Partial Public Class UcComplimentResource
                     End Try
                 Case "3", "5", "6", "7"
                     Try
+                        pnlDetail.Controls.Clear()
                         If objMedia IsNot Nothing Then
-                            pnlDetail.Controls.Clear()
                             objMedia.Dispose()
                         End If
                         objMedia = New UcCMPMedia("view")
