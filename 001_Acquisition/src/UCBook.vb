@@ -210,7 +210,7 @@ Public Class UcBook
         objClass.ChangeKeyBoard(0)
     End Sub
 
-    Private Sub txtNetprice_GotFocus(sender As Object, e As EventArgs) Handles txtPrice.GotFocus
+    Private Sub txtNetprice_GotFocus(sender As Object, e As EventArgs) Handles txtPrice.GotFocus, txtNetprice.GotFocus
         objClass.ChangeKeyBoard(0)
     End Sub
 

@@ -252,9 +252,9 @@ Public Class UcBookFair
         objClass.ChangeKeyBoard(0)
     End Sub
     ''' <summary>
-    ''' Wired to txtPrice.GotFocus.
+    ''' Wired to txtPrice.GotFocus and txtNetprice.GotFocus.
     ''' </summary>
-    Private Sub txtNetprice_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPrice.GotFocus
+    Private Sub txtNetprice_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPrice.GotFocus, txtNetprice.GotFocus
         objClass.ChangeKeyBoard(0)
     End Sub
 #End Region
