@@ -269,11 +269,12 @@ Partial Public Class UcManageMember
     Private Sub txtPage_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPage.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
-                If txtPage.Text = "" Then Exit Sub
+                Dim pageValue As Integer
+                If Not Integer.TryParse(txtPage.Text, pageValue) Then Exit Sub
                 Me.Cursor = Cursors.WaitCursor
                 ' The page box is 1-based and Load_ACQITEM is 0-based, so typing 3 loads page
                 ' index 2.
-                Load_ACQITEM(Math.Max(CInt(txtPage.Text) - 1, 0))
+                Load_ACQITEM(Math.Max(pageValue - 1, 0))
                 Me.Cursor = Cursors.Default
         End Select
     End Sub
