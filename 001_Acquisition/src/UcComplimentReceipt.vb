@@ -643,10 +643,11 @@ Public Class UcComplimentReceipt
     Private Sub txtPage_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPage.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
-                If Not IsNumeric(txtPage.Text) OrElse CInt(txtPage.Text) < 1 Then Exit Sub
+                Dim page As Integer
+                If Not Integer.TryParse(txtPage.Text, page) OrElse page < 1 Then Exit Sub
                 Me.Cursor = Cursors.WaitCursor
                 ' The page box is 1-based and Load_CMPDocument takes a 0-based page.
-                Load_CMPDocument(CInt(txtPage.Text) - 1, searchMode)
+                Load_CMPDocument(page - 1, searchMode)
                 Me.Cursor = Cursors.Default
         End Select
     End Sub
