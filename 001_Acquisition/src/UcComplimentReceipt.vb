@@ -656,7 +656,7 @@ Public Class UcComplimentReceipt
 
         ' This lets through control keys (0 to 31, which covers Backspace and Enter), digits 48 to
         ' 57 and DEL 127, and drops every other key. Pasted text does not pass through KeyPress,
-        ' which is why KeyDown still checks IsNumeric.
+        ' which is why KeyDown still checks the number.
         Select Case Asc(e.KeyChar)
             Case 0 To 31
                 Exit Select
