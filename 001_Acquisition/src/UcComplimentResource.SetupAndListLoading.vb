@@ -92,6 +92,11 @@ Partial Public Class UcComplimentResource
             If dtDoner Is Nothing OrElse dtDoner.Rows.Count = 0 Then
                 ' Both branches append the "all" row and select it, so the donor filter starts
                 ' unfiltered whether or not any donors came back.
+                If dtDoner Is Nothing Then
+                    dtDoner = New DataTable
+                    dtDoner.Columns.Add("VDID", GetType(String))
+                    dtDoner.Columns.Add("VDNAME", GetType(String))
+                End If
                 Dim dr As DataRow
                 dr = dtDoner.NewRow
                 dr("VDID") = "9999"
