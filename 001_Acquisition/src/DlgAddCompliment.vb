@@ -506,6 +506,7 @@ Public Class DlgAddCompliment
                         If ISBN_ISSN.Verify(book.ISBN) = False Then
                             If MessageBox.Show(getMessage("ระบุ ISBN : {0} ไม่ถูกต้อง  vbCrLf  ต้องการทำงานต่อหรือไม่", book.ISBN), "", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
                             Else
+                                Exit Sub
                             End If
                         End If
                     End If
@@ -644,6 +645,7 @@ Public Class DlgAddCompliment
                         If ISBN_ISSN.Verify(serial.ISSN) = False Then
                             If MessageBox.Show(getMessage("ระบุ ISSN : {0} ไม่ถูกต้อง  vbCrLf  ต้องการทำงานต่อหรือไม่", serial.ISSN), "", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
                             Else
+                                Exit Sub
                             End If
                         End If
                     End If
@@ -759,6 +761,7 @@ Public Class DlgAddCompliment
                         If ISBN_ISSN.Verify(media.ISBN) = False Then
                             If MessageBox.Show(getMessage("ระบุ ISBN : {0} ไม่ถูกต้อง  vbCrLf  ต้องการทำงานต่อหรือไม่", media.ISBN), "", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
                             Else
+                                Exit Sub
                             End If
                         End If
                     End If
@@ -887,6 +890,7 @@ Public Class DlgAddCompliment
                         If ISBN_ISSN.Verify(media.ISBN) = False Then
                             If MessageBox.Show(getMessage("ระบุ ISBN : {0} ไม่ถูกต้อง  vbCrLf  ต้องการทำงานต่อหรือไม่", media.ISBN), "", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
                             Else
+                                Exit Sub
                             End If
                         End If
                     End If
