@@ -554,4 +554,48 @@ Public Class QuotationBookFairEDBTests
         ' Set aside, out of the other quotation tests' lists.
         db.Execute("update lib_acqitem set processid = 99 where acqbibid in (" & bibs(0) & ", " & bibs(1) & ")")
     End Sub
+
+    <Fact>
+    Public Sub A13_ComparisonSavedForTheTickedTitleGivesItItsOwnCheaperVendorWhileAnotherTitleIsCurrent()
+        ' Two titles of two copies each, both quoted by vendors 1 and 4: vendor 4 is cheaper for
+        ' the first, vendor 1 for the second.
+        Dim qtid = Scalar("select nvl(max(qtid), 0) + 1 from lib_acqquotation")
+        db.Execute("insert into lib_acqquotation (qtid, qunumber, qtenddate, qtflag) values (:q, 'Q-CMP', '25991231', 0)", New SQLParam(":q", qtid))
+        Dim bibs As New List(Of String)
+        For Each t In {New String() {"Aa Compared Ticked", "95", "90"}, New String() {"Bb Compared Current", "70", "80"}}
+            Dim b = Scalar("select nvl(max(acqbibid), 0) + 1 from lib_acqbib")
+            db.Execute("insert into lib_acqbib (acqbibid, title, author, publisherid, prioid, mattypeid, repeatflag) values (:b, :t, 'Writer', 2, 3, 1, 0)", New SQLParam(":b", b), New SQLParam(":t", t(0)))
+            For copy = 1 To 2
+                db.Execute("insert into lib_acqitem (acqitemid, acqbibid, vdid, processid, locationid, acqtypeid) select nvl(max(acqitemid), 0) + 1, :b, 1, 404, 1, 2 from lib_acqitem", New SQLParam(":b", b))
+                db.Execute("insert into lib_acqquotationlist (qtid, acqitemid, qtflag) select :q, max(acqitemid), 0 from lib_acqitem", New SQLParam(":q", qtid))
+                For Each offer In {New String() {"1", t(1)}, New String() {"4", t(2)}}
+                    db.Execute("insert into lib_acqresponse (qtid, acqitemid, vdid, price, discount, offer, quantity, priceuntil, transfertime, quodate, quono) select :q, max(acqitemid), :v, 100, 0, :o, 1, 25991231, '7', '25690101', 'Q-CMP' from lib_acqitem",
+                               New SQLParam(":q", qtid), New SQLParam(":v", offer(0)), New SQLParam(":o", offer(1)))
+                Next
+            Next
+            bibs.Add(b)
+        Next
+        Dim form As Form = Nothing
+        Session.Answering("OK", Sub()
+                                    menu.CallShortcut("Acquisition.FrmQuotation", New String() {})
+                                    form = BelsaVik.PublicVar.MainForm.ActiveMdiChild
+                                End Sub)
+        Session.Answering("OK", Sub() Session.Find(Of TabControl)(form, "TabControl1").SelectedIndex = 2)
+        Dim compare = Page(form, "TabControl2", 1)
+        Dim titles = Session.Find(Of DataGridView)(compare, "dgvCompareResource")
+        ' The first title is ticked, then the arrow key moves the current row to the second.
+        Dim ticked = titles.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Colacqbibid").Value) = bibs(0))
+        titles.CurrentCell = ticked.Cells(1)
+        ticked.Cells("ColCheck").Value = True
+        titles.CurrentCell = titles.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Colacqbibid").Value) = bibs(1)).Cells(1)
+        Dim asked = Run("Yes", Sub() Session.Raise(compare, "btnEnd_Click", Nothing, EventArgs.Empty))
+        Assert.Equal({"ยืนยันการบันทึกการเปรียบเทียบราคาหรือไม่", "บันทึกข้อมูลเรียบร้อยแล้ว"}, asked)
+        ' Both copies of the ticked title go to its own cheaper vendor 4 at its price; the other
+        ' title still waits for its comparison.
+        Assert.Equal("2", Scalar("select count(*) from lib_acqitem where vdid = 4 and netprice = 90 and processid = 300 and acqbibid = " & bibs(0)))
+        Assert.Equal("2", Scalar("select count(*) from lib_acqitem where processid = 404 and acqbibid = " & bibs(1)))
+        form.Close()
+        ' Set aside, out of the other quotation tests' lists.
+        db.Execute("update lib_acqitem set processid = 99 where acqbibid in (" & bibs(0) & ", " & bibs(1) & ")")
+    End Sub
 End Class
