@@ -213,6 +213,24 @@ Public Class WorklistGiftsThanksTests
         form.Close()
     End Sub
     <Fact>
+    Public Sub A16_GiftEditedWithAWrongIsbnStaysAsItWasWhenTheOfficerDoesNotGoOn()
+        Dim title = "Gift Kept " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim form = Open("Node41")
+        Dim list = Field(Of TabPage)(form, "TabPage5").Controls(0)
+        Run("Yes", Sub() Session.Raise(list, "tsbNew_Click", Nothing, EventArgs.Empty),
+            New Dictionary(Of String, Action(Of Form)) From {{"DlgAddCompliment", NewGift(title)}})
+        Dim grid = Field(Of DataGridView)(list, "dgvSuggestion")
+        grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColitemTitle").Value).StartsWith(title)).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+        Session.Raise(list, "tsbEditDetail_Click", Nothing, EventArgs.Empty)
+        Dim book = Field(Of Panel)(list, "pnlDetail").Controls(0)
+        Session.Find(Of TextBox)(book, "txtBookTitle").Text = title & " edited"
+        Session.Find(Of TextBox)(book, "txtISBN").Text = "9780000000001"
+        ' The wrong ISBN is pointed out; answered No, nothing is saved.
+        Dim asked = Run("No", Sub() Session.Raise(list, "tabSave_Click", Nothing, EventArgs.Empty))
+        Assert.True(Scalar("select count(*) from lib_acqcmpresource where sgtitle = :t and sgisbn is null", New SQLParam(":t", title)) = "1", String.Join(" | ", asked))
+        form.Close()
+    End Sub
+    <Fact>
     Public Sub A16_GiftsImportedFromACsvWaitAsGifts()
         Dim tag = Guid.NewGuid.ToString("N").Substring(0, 6)
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "gifts" & tag & ".csv")
