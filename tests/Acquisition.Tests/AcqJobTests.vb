@@ -425,6 +425,22 @@ Public Class AcqJobTests
     End Sub
 
     <Fact>
+    Public Sub A25_JournalWithoutAVendorShowsItsDetailWithoutAnError()
+        ' The seeded journal waits for its membership (901) with no vendor on its copy.
+        db.Execute("update lib_acqitem set processid = 901, vdid = null where acqitemid = 900")
+        Try
+            Dim form = Open("srlMember")
+            Dim asked = Run("OK", Sub() Field(Of TabControl)(form, "TabControl1").SelectedIndex = 1)
+            Dim page = Field(Of UserControl)(form, "objMnMember")
+            Assert.Empty(asked)
+            Assert.Equal("900", CStr(Field(Of DataGridView)(page, "dgvSuggestion").CurrentRow.Cells("ColACQBIBID").Value))
+            form.Close()
+        Finally
+            db.Execute("update lib_acqitem set processid = 902, vdid = 2 where acqitemid = 900")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub A03_KeywordFindsTheSuggestionAndTheCatalogueRecord()
         Dim form = Open("ResourceRecord")
         Dim asked = Session.Answering("OK", Sub() Session.Raise(form, "btSearch_Click", Nothing, EventArgs.Empty))
