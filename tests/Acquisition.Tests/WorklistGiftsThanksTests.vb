@@ -227,8 +227,13 @@ Public Class WorklistGiftsThanksTests
         Session.Find(Of TextBox)(book, "txtISBN").Text = "9780000000001"
         ' The wrong ISBN is pointed out; answered No, nothing is saved.
         Dim asked = Run("No", Sub() Session.Raise(list, "tabSave_Click", Nothing, EventArgs.Empty))
-        Assert.True(Scalar("select count(*) from lib_acqcmpresource where sgtitle = :t and sgisbn is null", New SQLParam(":t", title)) = "1", String.Join(" | ", asked))
-        form.Close()
+        Try
+            Assert.True(Scalar("select count(*) from lib_acqcmpresource where sgtitle = :t and sgisbn is null", New SQLParam(":t", title)) = "1", String.Join(" | ", asked))
+            form.Close()
+        Finally
+            ' Out of the donor's gifts that the other gift tests count.
+            db.Execute("delete from lib_acqcmpresource where sgtitle like :t", New SQLParam(":t", title & "%"))
+        End Try
     End Sub
     <Fact>
     Public Sub A16_GiftsImportedFromACsvWaitAsGifts()
