@@ -496,8 +496,8 @@ Public NotInheritable Class FrmImpOffline
                                     cmd.Parameters.Clear()
                                     cmd.Parameters.Add(":BibID", bibid)
                                     cmd.Parameters.Add(":TagID", r.TagID)
-                                    cmd.Parameters.Add(":ISN", strData.Replace("'", "''"))
-                                    cmd.Parameters.Add(":Normal", norData.Replace("'", "''"))
+                                    cmd.Parameters.Add(":ISN", strData)
+                                    cmd.Parameters.Add(":Normal", norData)
                                     cmd.ExecuteNonQuery()
                                 End If
                             Case "245" 'Title
@@ -526,13 +526,13 @@ Public NotInheritable Class FrmImpOffline
                     cmd.CommandText = strSQL
                     cmd.Parameters.Clear()
                     cmd.Parameters.Add(":BibID", bibid)
-                    cmd.Parameters.Add(":Title", tagTitle.Replace("'", "''"))
-                    cmd.Parameters.Add(":Author", tagAuth.Replace("'", "''"))
-                    cmd.Parameters.Add(":Publisher", tagPublish.Replace("'", "''"))
-                    cmd.Parameters.Add(":PubYear", tagYear.Replace("'", "''"))
+                    cmd.Parameters.Add(":Title", tagTitle)
+                    cmd.Parameters.Add(":Author", tagAuth)
+                    cmd.Parameters.Add(":Publisher", tagPublish)
+                    cmd.Parameters.Add(":PubYear", tagYear)
                     cmd.Parameters.Add(":Mattype", CInt(mtype).ToString)
                     cmd.Parameters.Add(":Status", "1")
-                    cmd.Parameters.Add(":Edition", tagEdition.Replace("'", "''"))
+                    cmd.Parameters.Add(":Edition", tagEdition)
                     cmd.ExecuteNonQuery()
                 Else
                     'เนื้อหาบรรณานุกรม
@@ -551,20 +551,20 @@ Public NotInheritable Class FrmImpOffline
                     cmd.CommandText = strSQL
                     cmd.Parameters.Clear()
                     cmd.Parameters.Add(":BibID", bibid)
-                    cmd.Parameters.Add(":Title", mElement.Title.Trim.Replace("'", "''"))
-                    cmd.Parameters.Add(":Author", mElement.Author.Trim.Replace("'", "''"))
+                    cmd.Parameters.Add(":Title", mElement.Title.Trim)
+                    cmd.Parameters.Add(":Author", mElement.Author.Trim)
                     If Not (mElement.Edition Is Nothing) AndAlso (mElement.Edition.Count > 0) Then
                         ' Editions are stored as "{e1}{e2}", for example "{2nd ed}{Rev}".
                         ' checkBibRepeat searches with like '%{e}%', so the braces make a match
                         ' cover a whole entry rather than part of one.
-                        cmd.Parameters.Add(":Edition", ("{" & String.Join("}{", mElement.Edition.ToArray) & "}").Trim.Replace("'", "''"))
+                        cmd.Parameters.Add(":Edition", ("{" & String.Join("}{", mElement.Edition.ToArray) & "}").Trim)
                     Else
                         cmd.Parameters.Add(":Edition", "")
                     End If
                     If Not (mElement.Publication Is Nothing) AndAlso (mElement.Publication.Count > 0) Then
                         ' This uses the same "{p1}{p2}" form as edition. The publication like
                         ' '%{c}%' lookups in checkBibRepeat depend on it.
-                        cmd.Parameters.Add(":Publication", ("{" & String.Join("}{", mElement.Publication.ToArray) & "}").Trim.Replace("'", "''"))
+                        cmd.Parameters.Add(":Publication", ("{" & String.Join("}{", mElement.Publication.ToArray) & "}").Trim)
                     Else
                         cmd.Parameters.Add(":Publication", "")
                     End If
