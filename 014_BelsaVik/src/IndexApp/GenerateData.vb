@@ -413,8 +413,8 @@ Namespace IndexApp
                                 .Parameters.Clear()
                                 .Parameters.Add(":BibID", bibid)
                                 .Parameters.Add(":TagID", "020")
-                                .Parameters.Add(":ISN", ListOfstrIsbn.Item(i).Replace("'", "''"))
-                                .Parameters.Add(":Normal", ListOfstrIsbnNormal.Item(i).Replace("'", "''"))
+                                .Parameters.Add(":ISN", ListOfstrIsbn.Item(i))
+                                .Parameters.Add(":Normal", ListOfstrIsbnNormal.Item(i))
                                 .ExecuteNonQuery()
                             End With
                         Next
@@ -431,8 +431,8 @@ Namespace IndexApp
                                 ' Every ISSN row is stored with tag 022, whichever tag it came
                                 ' from.
                                 .Parameters.Add(":TagID", "022")
-                                .Parameters.Add(":ISN", ListOfstrIssn.Item(i).Replace("'", "''"))
-                                .Parameters.Add(":Normal", ListOfstrIssnNormal.Item(i).Replace("'", "''"))
+                                .Parameters.Add(":ISN", ListOfstrIssn.Item(i))
+                                .Parameters.Add(":Normal", ListOfstrIssnNormal.Item(i))
                                 .ExecuteNonQuery()
                             End With
                         Next
