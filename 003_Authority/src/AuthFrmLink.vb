@@ -299,7 +299,7 @@ Public Class AuthFrmLink
                 End Select
         End Select
         strSQL &= " and a.TYPEID = b.TYPEID"
-        strSQL &= " order by substr(AUTHVIEWCATALOG,100) ASC"
+        strSQL &= " order by substr(AUTHVIEWCATALOG,1,100) ASC"
 
         Return strSQL
     End Function

@@ -441,7 +441,7 @@ Public Class FcGenerateAuthRec
         ' Every branch above leaves a condition in place, so this join can always start with
         ' "and".
         strSQL &= " and a.TYPEID = b.TYPEID"
-        strSQL &= " order by substr(AUTHVIEWCATALOG,100) ASC"
+        strSQL &= " order by substr(AUTHVIEWCATALOG,1,100) ASC"
         Gen_Search_SQL_Exactly = strSQL
     End Function
 #End Region
