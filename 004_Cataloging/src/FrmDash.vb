@@ -169,7 +169,7 @@ Public NotInheritable Class FrmDash
     End Sub
 
     Private Sub dgvDash_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDash.CellDoubleClick
-        If dgvDash.CurrentRow Is Nothing Then Exit Sub
+        If e.RowIndex < 0 OrElse dgvDash.CurrentRow Is Nothing Then Exit Sub
 
         callFunction(dgvDash.CurrentRow.Cells("ColID").Value)
     End Sub
