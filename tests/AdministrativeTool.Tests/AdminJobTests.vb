@@ -181,6 +181,30 @@ Public Class AdminJobTests
     End Sub
 
     <Fact>
+    Public Sub AnEditedLinkReplacesOnlyTheAddressInItsField()
+        Dim bib As String = "b" & (CInt(Scalar("select nvl(max(to_number(substr(bibid,2))),0) from lib_bibinfo where bibid like 'b%'")) + 2).ToString("00000000")
+        Dim good As String = Scalar("select download from lib_fileurl where groupname='Medias'") & "/"
+        db.Execute("insert into lib_bibdirdf(bibid, tagid, indicator1, indicator2, subfield, linenumber) values(:b, '856', '4', '0', :s, 1)",
+                   New SQLParam(":b", bib), New SQLParam(":s", ChrW(31) & "uhttp://127.0.0.1:9/old" & ChrW(31) & "zWeb site"))
+        Dim form = Session.OpenFromMenu(menu, "nodeElecLink")
+        Dim grid = Session.Find(Of DataGridView)(form, "dgvLink")
+        Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColBibID").Value) = bib)
+        ' The Edit cell opens the editor as a dialog, where the new address is typed and saved
+        Using t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   Dim edit = Application.OpenForms.OfType(Of AdministrativeTool.FrmEditLink).FirstOrDefault
+                                   If edit Is Nothing OrElse Session.Find(Of TextBox)(edit, "txtUrl").Text = good Then Return
+                                   Session.Find(Of TextBox)(edit, "txtUrl").Text = good
+                                   Session.Find(Of Button)(edit, "btnSave").PerformClick()
+                               End Sub
+            t.Start()
+            Session.Raise(form, "dgvLink_CellClick", grid, New DataGridViewCellEventArgs(grid.Columns("ColEdit").Index, row.Index))
+        End Using
+        Assert.Equal(ChrW(31) & "u" & good & ChrW(31) & "zWeb site", Scalar("select subfield from lib_bibdirdf where bibid=:b and tagid='856'", New SQLParam(":b", bib)))
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub ServerStatusShowsTheMonitorPage()
         Dim form = Session.OpenFromMenu(menu, "nodeServer")
         Dim browser = form.Controls.Find("wbsMonitor", True).OfType(Of WebBrowser).Single
