@@ -480,6 +480,8 @@ Public Class CatalogingJobTests
         SaveItem(bibid, "S" & bibid, "Z665 S5")
         Dim item As New SQLParam(":i", Scalar("select itemid from lib_item where bibid=:b", New SQLParam(":b", bibid)))
         db.Execute("update lib_item set itemclassid=2, locationid=2, currentlocationid=2, collectionid='2', itemstatusid=15, itemsourceid=3 where itemid=:i", item)
+        ' An accompanying item, which a save without the accompanying dialog keeps
+        db.Execute("insert into lib_accompanying (itemid, itemidlinkto) values (:i, :l)", item, New SQLParam(":l", "A" & bibid))
         Dim values As String = "select itemclassid||','||locationid||','||currentlocationid||','||collectionid||','||itemstatusid||','||itemsourceid from lib_item where itemid=:i"
         Using f As New Cataloging.FrmItem(bibid, item.getValue, BelsaVik.OpenMode.Edit)
             ' Shown, as the language is applied on load
@@ -491,6 +493,7 @@ Public Class CatalogingJobTests
             Assert.Empty(Session.Answering("OK", Sub() Session.Raise(f, "btnSuccess_Click", Nothing, EventArgs.Empty)).Where(Function(m) Not m.Contains("เรียบร้อย")))
         End Using
         Assert.Equal("2,2,2,2,15,3", Scalar(values, item))
+        Assert.Equal("A" & bibid, Scalar("select itemidlinkto from lib_accompanying where itemid=:i", item))
     End Sub
 
     <Fact>
