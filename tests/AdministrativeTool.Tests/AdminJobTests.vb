@@ -124,6 +124,37 @@ Public Class AdminJobTests
     End Sub
 
     <Fact>
+    Public Sub ExportWritesTheListedRecordsOfAReviewFile()
+        Dim n As Integer = CInt(Scalar("select nvl(max(to_number(substr(bibid,2))),0) from lib_bibinfo where bibid like 'b%'")) + 1
+        Dim bib As String = "b" & n.ToString("00000000")
+        db.Execute("insert into lib_bibinfo(bibid, bibstatusid, mattypeid) values(:b, 1, 1)", New SQLParam(":b", bib))
+        db.Execute("insert into lib_bibleader(bibid, leader) values(:b, '00000nam a2200000 a 4500')", New SQLParam(":b", bib))
+        db.Execute("insert into lib_bibdirdf(bibid, tagid, indicator1, indicator2, subfield, linenumber) values(:b, '245', '1', '0', :s, '1')",
+                   New SQLParam(":b", bib), New SQLParam(":s", ChrW(31) & "aListed title"))
+        ' A review list of ids as typed, upper case, with a record since deleted
+        Dim name As String = "Export " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        db.Execute("insert into lib_crlreviewfile(rvfname, rvfheader, rvfprivacy, rvfstatus) values(:n, 'Bib ID', 1, 1)", New SQLParam(":n", name))
+        Dim rvfid As String = Scalar("select rvfid from lib_crlreviewfile where rvfname=:n", New SQLParam(":n", name))
+        For Each id In {"b" & (n + 1).ToString("00000000"), bib.ToUpper}
+            db.Execute("insert into lib_crlreviewfilerec(rvfid, rvfrecdata) values(:r, :d)", New SQLParam(":r", rvfid), New SQLParam(":d", id))
+        Next
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid.ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim form = Session.OpenFromMenu(menu, "nodeExportMarc")
+        Dim tabs = Session.Find(Of TabControl)(form, "TabControl1")
+        tabs.SelectedTab = tabs.TabPages("TabPage3")
+        Session.Find(Of ComboBox)(form, "cmbReview").SelectedValue = CDec(rvfid)
+        Dim asked = Session.Answering("OK", Sub()
+                                                Session.Raise(form, "btnExport_Click", Nothing, EventArgs.Empty)
+                                                Session.WaitFor(Function() Session.Find(Of Button)(form, "btnExport").Enabled)
+                                            End Sub, IO.Path.Combine(folder, name & ".mrc"))
+        Assert.Contains("ส่งออกเรียบร้อยแล้ว", asked)
+        Dim written = IO.File.ReadAllLines(IO.Directory.GetFiles(folder).Single)
+        Assert.Contains("Listed title", written.Single)
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub UsersOnlineListsWhoIsSignedInAndNotSignedOff()
         Dim client As String = Scalar("select nvl(max(clientid),0)+1 from lib_client")
         db.Execute("insert into lib_client(clientid, mcaddress, computername, locationid, status) values(:id, 'AA-00', :pc, 1, 1)",
