@@ -81,7 +81,7 @@ Public NotInheritable Class FrmCirMonitor
         ds = vtcservice.getLocationClient()
         If (ds IsNot Nothing) AndAlso (ds.Tables.Count > 0) Then
             'Load Location zone
-            Dim dtZoneLoc As DataTable = (From o As DataRow In ds.Tables(0) Order By (o("locationnamethai").ToString.ToLower)).CopyToDataTable()
+            Dim dtZoneLoc As DataTable = If(ds.Tables(0).Rows.Count = 0, ds.Tables(0).Clone(), (From o As DataRow In ds.Tables(0) Order By (o("locationnamethai").ToString.ToLower)).CopyToDataTable())
             Dim row As DataRow = dtZoneLoc.NewRow
             row("locationid") = "-1"
             row("locationnamethai") = "ทั้งหมด"
