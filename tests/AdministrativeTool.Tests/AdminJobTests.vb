@@ -258,4 +258,17 @@ Public Class AdminJobTests
         Session.WaitFor(Function() grid.Rows.Cast(Of DataGridViewRow).Any(Function(r) CInt(r.Cells("ColLocTotal").Value) >= 2))
         form.Close()
     End Sub
+
+    <Fact>
+    Public Sub TheMonitorOpensWhileNoZoneHasAClientYet()
+        ' The service lists only zones and locations with clients: every client leaves its zone for the test
+        db.Execute("update lib_virtualclient set vtczoneid=-vtczoneid")
+        Try
+            Dim form = Session.OpenFromMenu(menu, "nodeCirMonitor")
+            Assert.Equal(0, Session.Find(Of DataGridView)(form, "dgvLoc").Rows.Count)
+            form.Close()
+        Finally
+            db.Execute("update lib_virtualclient set vtczoneid=-vtczoneid")
+        End Try
+    End Sub
 End Class
