@@ -99,6 +99,28 @@ Public Class AdminJobTests
     End Sub
 
     <Fact>
+    Public Sub ASelectedZoneIsDeletedBesideADefaultZoneOfItsNameElsewhere()
+        ' Another location's default zone lends the new zone its name
+        Dim name As String = Scalar("select min(vtczonename) from lib_vtczone where vtccheckdel=0 and locationid<>1 and vtczonestatus=1")
+        Dim detail As New AdministrativeTool.FrmZoneDetail("1", "")
+        detail.Show()
+        Session.Find(Of TextBox)(detail, "txtName").Text = name
+        Session.Raise(detail, "btnSuccess_Click", Nothing, EventArgs.Empty)
+        detail.Close()
+        Dim zone As String = Scalar("select vtczoneid from lib_vtczone where vtczonename=:n and locationid=1 and vtczonestatus=1", New SQLParam(":n", name))
+        Dim form = Session.OpenFromMenu(menu, "nodeZone")
+        Dim grid = Session.Find(Of DataGridView)(form, "dgvZone")
+        For Each r In grid.Rows.Cast(Of DataGridViewRow).Where(Function(x) CStr(x.Cells("ColName").Value) = name)
+            r.Cells("ColChk").Value = True
+        Next
+        Dim said = Session.Answering("Yes", Sub() Session.Raise(form, "btnDel_Click", Nothing, EventArgs.Empty))
+        Assert.Contains(said, Function(m) m.Contains("สามารถลบได้ 1 จาก 2 รายการ"))
+        Assert.Equal("0", Scalar("select vtczonestatus from lib_vtczone where vtczoneid=:z", New SQLParam(":z", zone)))
+        Assert.Equal("1", Scalar("select min(vtczonestatus) from lib_vtczone where vtczonename=:n and vtccheckdel=0", New SQLParam(":n", name)))
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub ExportWritesTheChosenBibAsIso2709()
         Dim n As Integer = CInt(Scalar("select nvl(max(to_number(substr(bibid,2))),0) from lib_bibinfo where bibid like 'b%'")) + 1
         Dim bib As String = "b" & n.ToString("00000000")
