@@ -239,7 +239,7 @@ Public Class UcMap
         objClass.ChangeKeyBoard(0)
     End Sub
 
-    Private Sub txtNetprice_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPrice.GotFocus
+    Private Sub txtNetprice_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPrice.GotFocus, txtNetprice.GotFocus
         objClass.ChangeKeyBoard(0)
     End Sub
 
