@@ -159,9 +159,11 @@ Public Class UcOrderBookFair
                     objResource.UpdateAcqItemStatusWithComm(ItemIDList, 13, Comm)
 
 
-                    strSQL = "select max(ORDERID) as ORDERID from lib_acqorder"
+                    strSQL = "select ORDERID from lib_acqorder where ORDERID=:porderid"
                     Comm.CommandText = strSQL
+                    Comm.Parameters.Add("porderid", PODOCID)
                     Dim oDR As Oracle.ManagedDataAccess.Client.OracleDataReader = Comm.ExecuteReader
+                    Comm.Parameters.Clear()
                     If oDR.HasRows Then
                         oDR.Read()
                         _ORDERID = CType(oDR("ORDERID"), Object).ToString
