@@ -224,7 +224,7 @@ Partial Public Class UcNoReceiptOrder
                                     End If
                                 Else
                                     Dim countUPID As Integer = dt_UPID.Rows.Count
-                                    Dim Multi As Double = dgvRow.Cells("ColInvoicePrice1").Value.ToString() * dgvRow.Cells("ColrecpQty").Value.ToString()
+                                    Dim Multi As Double = CDbl(dgvRow.Cells("ColInvoicePrice1").Value.ToString())
                                     Dim Division As Double = Multi / countUPID
                                     For idx As Integer = 0 To dt_UPID.Rows.Count - 1
                                         If dt_UPID.Rows.Count > 0 Then
