@@ -280,7 +280,7 @@ Partial Public Class UcNoReceiptOrder
                                             End If
                                         End If
                                         If CDbl(dgvRow.Cells("ColPrice1").Value.ToString()) > CDbl(dgvRow.Cells("ColInvoicePrice1").Value.ToString()) Then
-                                            DiffMoneychk = dgvRow.Cells("ColPrice1").Value.ToString() - dgvRow.Cells("ColInvoicePrice1").Value.ToString()
+                                            DiffMoneychk = (dgvRow.Cells("ColPrice1").Value.ToString() - dgvRow.Cells("ColInvoicePrice1").Value.ToString()) / countUPID
                                             'เท่ากับตามงบกัน
                                             strSQL = objPolicy.INSERT_TRANSACTION(itId.ToString(), dt_UPID.Rows(idx).Item("unitid").ToString(), dt_UPID.Rows(idx).Item("budgetid").ToString(), Division, 10, excno, "ตรวจรับ", cmd, dt_UPID.Rows(idx).Item("upid").ToString(), False)
                                             cmd.CommandText = strSQL
@@ -296,7 +296,7 @@ Partial Public Class UcNoReceiptOrder
                                             cmd.CommandText = strSQL
                                             cmd.ExecuteNonQuery()
                                         ElseIf CDbl(dgvRow.Cells("ColPrice1").Value.ToString()) < CDbl(dgvRow.Cells("ColInvoicePrice1").Value.ToString()) Then
-                                            DiffMoneychk = dgvRow.Cells("ColInvoicePrice1").Value.ToString() - dgvRow.Cells("ColPrice1").Value.ToString()
+                                            DiffMoneychk = (dgvRow.Cells("ColInvoicePrice1").Value.ToString() - dgvRow.Cells("ColPrice1").Value.ToString()) / countUPID
                                             'เท่ากับตามงบกัน
                                             strSQL = objPolicy.INSERT_TRANSACTION(itId.ToString(), dt_UPID.Rows(idx).Item("unitid").ToString(), dt_UPID.Rows(idx).Item("budgetid").ToString(), Division, 10, excno, "ตรวจรับ", cmd, dt_UPID.Rows(idx).Item("upid").ToString(), False)
                                             cmd.CommandText = strSQL
