@@ -15,6 +15,7 @@ Partial Public Class UcNoReceiptOrder
             Dim cmd As OracleCommand = db.Conn.CreateCommand
             Dim trans As OracleTransaction = db.Conn.BeginTransaction
             cmd.Transaction = trans
+            Dim committed As Boolean = False
             Try
                 strSQL = "insert into lib_acqinvoice(INVID,INVCODE,INVDATE,PICTUREPATH,VDID)"
                 strSQL &= " values("
@@ -332,6 +333,7 @@ Partial Public Class UcNoReceiptOrder
                     ExecuteBound(cmd, "INSERT INTO LIB_ACQINTEAMHISTORY(EXCTEAMID,OFFICERID,POSITION,EXCNO,EXCDATE) values(" & ExaTeam & ",:officerid,:position,:excno,'" & serverdate & "')", drowIn.Cells("Colmemberid").Value.ToString, drowIn.Cells("Colpositionid").Value.ToString, txtReceiptNo.Text)
                 Next
                 trans.Commit()
+                committed = True
                 db.CloseConn(Nothing)
                 'upload
                 Dim ftpDT As New DataTable
@@ -347,9 +349,9 @@ Partial Public Class UcNoReceiptOrder
                 End If
                 Return True
             Catch ex As Exception
-                trans.Rollback()
+                If Not committed Then trans.Rollback()
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 8, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                Return False
+                Return committed
             Finally
                 db.CloseConn(Nothing)
             End Try
