@@ -23,6 +23,7 @@ Partial Public Class UcNoReceiptOrder
         pathDT = objClass.loadFtpPath()
         'upload invoice file
         Dim pathname As String = txtPath.Text
+        Dim hasPicture As Boolean = False
         ' The file is uploaded before the transaction opens, named as the new invoice id plus the
         ' local file's extension, which is the same name stored in PICTUREPATH. A later rollback
         ' does not remove the uploaded file.
@@ -32,6 +33,7 @@ Partial Public Class UcNoReceiptOrder
                 Dim webClientexam As WebClient = New WebClient
                 webClientexam.Credentials = New NetworkCredential(pathDT.Rows(0)("picusername").ToString(), pathDT.Rows(0)("picpassword").ToString())
                 webClientexam.UploadFile(pathDT.Rows(0)("Full").ToString() & "/invoice/" & newinvoiceid & fi.Extension, pathname)
+                hasPicture = True
             End If
         End If
         Dim db As New DbExecute
@@ -45,17 +47,17 @@ Partial Public Class UcNoReceiptOrder
                 strSQL = "insert into lib_acqinvoice(INVID,INVCODE,INVDATE"
                 ' The column and its placeholder are added under the same test as the values at
                 ' 82, so the bound values line up as invcode, invdate, picturepath, vdid.
-                If txtPath.TextLength <> 0 Then
+                If hasPicture Then
                     strSQL &= ",PICTUREPATH"
                 End If
                 strSQL &= ",VDID)" & _
                 " values(" & newinvoiceid & ",:invcode,:invdate"
-                If txtPath.TextLength <> 0 Then
+                If hasPicture Then
                     strSQL &= ",:picturepath"
                 End If
                 strSQL &= ",:vdid"
                 strSQL &= ")"
-                If txtPath.TextLength <> 0 Then
+                If hasPicture Then
                     ExecuteBound(cmd, strSQL, txtINVCode.Text, dtpINVDate.Value.ToString("yyyMMdd"), newinvoiceid & fi.Extension, cmbVendor.SelectedValue.ToString)
                 Else
                     ExecuteBound(cmd, strSQL, txtINVCode.Text, dtpINVDate.Value.ToString("yyyMMdd"), cmbVendor.SelectedValue.ToString)
