@@ -241,12 +241,17 @@ Partial Public Class UcNoReceiptOrder
                                     Dim rowcount As Integer = dtbudget.Rows.Count
                                     Dim netpriceperitem As Double = CDbl(drow.Cells("ColInvoicePrice1").Value.ToString) * CDbl(drow.Cells("ColrecpQty").Value.ToString)
                                     Dim netincaseexceed As Double = drow.Cells("ColInvoicePrice1").Value.ToString
+                                    cmd.CommandText = "select upid from lib_acqitem where acqitemid=:pacqitemid"
+                                    cmd.Parameters.Add("pacqitemid", regisitem)
+                                    Dim itemupid As String = Convert.ToString(cmd.ExecuteScalar())
+                                    cmd.Parameters.Clear()
                                     For count1 As Integer = 0 To dtbudget.Rows.Count - 1
+                                        If dtbudget.Rows(count1).Item("upid").ToString <> itemupid Then Continue For
                                         Dim startdate As String = dtbudget.Rows(count1).Item("startdate").ToString
                                         Dim enddate As String = dtbudget.Rows(count1).Item("enddate").ToString
                                         Dim lastusedate As String = dtbudget.Rows(count1).Item("lastusedate").ToString
                                         Dim lasttranusedate As String = dtbudget.Rows(count1).Item("LASTTRANSACDATE").ToString
-                                        ' On any budget row, a balance of zero or below, or a
+                                        ' On the item's budget row, a balance of zero or below, or a
                                         ' balance below one unit's invoice price, stops the whole
                                         ' save. False is returned before the commit, so nothing
                                         ' written so far in this call is committed.
