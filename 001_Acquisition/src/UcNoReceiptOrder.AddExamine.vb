@@ -262,6 +262,7 @@ Partial Public Class UcNoReceiptOrder
                                             MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "รายการที่ {0} มีงบประมาณไม่เพียงพอในการตรวจรับการสั่งซื้อ", drow.Cells("ColNO1").Value.ToString), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                                             Return False
                                         Else
+                                            dtbudget.Rows(count1).Item("balance") = CDbl(dtbudget.Rows(count1).Item("balance").ToString) - netincaseexceed
                                             ' The ordered price (ColPrice1) is compared with the
                                             ' invoice price. The invoice price is always posted as
                                             ' type 10 with "real". The difference is posted as

@@ -223,6 +223,7 @@ Partial Public Class UcNoReceiptOrder
                                         cmd.CommandText = strSQL
                                         cmd.ExecuteNonQuery()
                                     End If
+                                    dt_UPID.Rows(0).Item("balance") = CDbl(dt_UPID.Rows(0).Item("balance").ToString()) - CDbl(dgvRow.Cells("ColInvoicePrice1").Value.ToString())
                                 Else
                                     Dim countUPID As Integer = dt_UPID.Rows.Count
                                     Dim Multi As Double = CDbl(dgvRow.Cells("ColInvoicePrice1").Value.ToString())
@@ -320,6 +321,7 @@ Partial Public Class UcNoReceiptOrder
                                             cmd.CommandText = strSQL
                                             cmd.ExecuteNonQuery()
                                         End If
+                                        dt_UPID.Rows(idx).Item("balance") = CDbl(dt_UPID.Rows(idx).Item("balance").ToString()) - Division
                                     Next
                                 End If
                             End If
