@@ -42,6 +42,7 @@ Partial Public Class UcNoReceiptOrder
             Dim trans As OracleTransaction = db.Conn.BeginTransaction 'open transactions
             'transaction
             cmd.Transaction = trans 'assign transaction
+            Dim committed As Boolean = False
             Try
                 'insert invoice
                 strSQL = "insert into lib_acqinvoice(INVID,INVCODE,INVDATE"
@@ -355,6 +356,7 @@ Partial Public Class UcNoReceiptOrder
                 Next
                 '-----------------------------------------------------
                 trans.Commit()  'commit
+                committed = True
                 db.CloseConn()
                 ' Joins the received ids the same way as above, for example "11,12", and sends
                 ' them after the commit so that only saved items are reported.
@@ -373,9 +375,9 @@ Partial Public Class UcNoReceiptOrder
             Catch ex As Exception
                 ' Any failure before the commit undoes every insert and update made in this call.
                 ' The message shows the code 06.formID.9.1 followed by the error text.
-                trans.Rollback()  'rollback เมื่อ error
+                If Not committed Then trans.Rollback()  'rollback เมื่อ error
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 9, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                Return False
+                Return committed
             Finally
                 db.CloseConn()
             End Try

@@ -18,6 +18,7 @@ Partial Public Class UcNoReceiptOrder
         Dim t As String = objClass.GetServerTime
         Dim ExamC As String = ""
         Dim receiveDate As String
+        Dim committed As Boolean = False
         Dim db As New BelsaVik.Database.DbExecute()
         With db
             Dim cnn As OracleConnection
@@ -136,6 +137,7 @@ Partial Public Class UcNoReceiptOrder
                     Next
                     ' Commit comes before the mail, so a rolled-back batch never sends mail.
                     dbtran.Commit()
+                    committed = True
                     .CloseConn(Nothing)
 
                     ' Send mail ยกเลิกการจัดซื้อ
@@ -153,9 +155,9 @@ Partial Public Class UcNoReceiptOrder
                     Return True
                 Catch ex As Exception
                     ' The rollback undoes every row processed in this call.
-                    dbtran.Rollback()
+                    If Not committed Then dbtran.Rollback()
                     MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 10, 1) + ControlChars.CrLf + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                    Return False
+                    Return committed
                 Finally
                     .CloseConn(Nothing)
                 End Try
