@@ -596,6 +596,36 @@ Public Class AcqJobTests
     End Sub
 
     <Fact>
+    Public Sub A14_CopiesOfTwoUnitsReceivedChargeEachCopyOnce()
+        ' Two copies of 500, the second bought on the Faculty of Science's budget.
+        db.Execute("insert into lib_acqsuggestion (sgid, sgtitle, sgauthor, sgisbn, sgpublisher, sgyear, sgedition, sgquantity, sgprice, sgnetprice, sgreason, sgdate, sgtime, sgstatus, confirmflag, sgrepeatflag, suggestuserid, locationid, mattypeid, mediatype, langcode, prioid, upid, unit) values (34, 'การบริหารงานเทคนิคห้องสมุด', 'ผู้แต่ง', '', 2, '2568', '1', 2, 500, 500, 'อ่านประกอบ', '25691220', '100000', 1, 1, 0, 2001, 1, 1, 0, 'tha', 3, 1, 'เล่ม')")
+        Dim acqbibid = OrderTitle("34")
+        db.Execute("update lib_acqitem set upid = 2 where acqitemid = :i", New SQLParam(":i", Scalar("select max(acqitemid) from lib_acqitem where acqbibid = :b", New SQLParam(":b", acqbibid))))
+        Dim asked = ReceiveTitle(acqbibid, "RC011")
+        ' The two copies are charged their 1,000 between the units (it was 2,000: each copy was
+        ' charged the price of both).
+        Assert.True(CDec(Scalar("select sum(realamount) from lib_acqtransaction where tstypeid = 10 and acqitemid in (select acqitemid from lib_acqitem where acqbibid = :b)", New SQLParam(":b", acqbibid))) = -1000D, String.Join(" | ", asked))
+    End Sub
+
+    <Fact>
+    Public Sub A14_CopiesBeyondTheUnitsBalanceAreNotReceived()
+        ' Three copies of 400 on the Faculty of Arts, whose balance of 1,000 pays for two.
+        db.Execute("insert into lib_acqsuggestion (sgid, sgtitle, sgauthor, sgisbn, sgpublisher, sgyear, sgedition, sgquantity, sgprice, sgnetprice, sgreason, sgdate, sgtime, sgstatus, confirmflag, sgrepeatflag, suggestuserid, locationid, mattypeid, mediatype, langcode, prioid, upid, unit) values (35, 'วรรณกรรมไทยร่วมสมัย', 'ผู้แต่ง', '', 2, '2568', '1', 3, 400, 400, 'อ่านประกอบ', '25691220', '100000', 1, 1, 0, 2001, 1, 1, 0, 'tha', 3, 3, 'เล่ม')")
+        Dim acqbibid = OrderTitle("35")
+        Dim balance = Scalar("select balance from lib_acqunitpolicy where upid = 3")
+        db.Execute("update lib_acqunitpolicy set balance = 1000 where upid = 3")
+        Try
+            Dim asked = ReceiveTitle(acqbibid, "RC012")
+            ' The receipt is refused as a whole (all three were received and the balance left at -200).
+            Assert.True(asked.Any(Function(m) m.Contains("มีงบประมาณไม่เพียงพอในการตรวจรับการสั่งซื้อ")), String.Join(" | ", asked))
+            Assert.Equal("0", Scalar("select count(*) from lib_acqitem where acqbibid = :b and processid = 602", New SQLParam(":b", acqbibid)))
+            Assert.Equal(1000D, CDec(Scalar("select balance from lib_acqunitpolicy where upid = 3")))
+        Finally
+            db.Execute("update lib_acqunitpolicy set balance = :v where upid = 3", New SQLParam(":v", balance))
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub A19_BudgetHistoryShowsTheReceivedTitlesCharge()
         ReceiveTitle(OrderTitle("7"), "RC002")
         Dim form = Open("transaction")
