@@ -159,10 +159,10 @@ Public Class AcqJobTests
     ''' <summary>The amounts the budget-cut dialogs showed after each receipt.</summary>
     Private ReadOnly cuts As New List(Of String)
 
-    ''' <summary>Receives the ordered copies of the title (all, or copies) on one receipt, picked by vendor 2 or by order (A14), on the receipt screen given or a new one; returns the messages.</summary>
-    Private Function ReceiveTitle(acqbibid As String, receiptNo As String, Optional copies As String = Nothing, Optional orderid As String = Nothing, Optional screen As Form = Nothing) As List(Of String)
+    ''' <summary>Receives the ordered copies of the title (all, or copies) on one receipt, picked by vendor 2 or by order (A14), on the receipt screen given or a new one (on its page, the first by default); returns the messages.</summary>
+    Private Function ReceiveTitle(acqbibid As String, receiptNo As String, Optional copies As String = Nothing, Optional orderid As String = Nothing, Optional screen As Form = Nothing, Optional page As String = "recp1") As List(Of String)
         Dim form = If(screen, Open("receipt"))
-        Dim recp = Field(Of UserControl)(form, "recp1")
+        Dim recp = Field(Of UserControl)(form, page)
         Dim grid = Field(Of DataGridView)(recp, "DgvReceipt")
         Dim asked = Run("OK", Sub() Session.Raise(recp, "btnAdd_Click", Nothing, EventArgs.Empty))
         ' The vendor's (or the order's) ordered copies.
@@ -605,6 +605,24 @@ Public Class AcqJobTests
         ' The two copies are charged their 1,000 between the units (it was 2,000: each copy was
         ' charged the price of both).
         Assert.True(CDec(Scalar("select sum(realamount) from lib_acqtransaction where tstypeid = 10 and acqitemid in (select acqitemid from lib_acqitem where acqbibid = :b)", New SQLParam(":b", acqbibid))) = -1000D, String.Join(" | ", asked))
+    End Sub
+
+    <Fact>
+    Public Sub A14_CopiesInspectedAgainOnTwoUnitsChargeEachCopyOnce()
+        ' Three copies of 300, one received; the two left, one of them on the Faculty of Science's
+        ' budget, are received on the second inspection.
+        db.Execute("insert into lib_acqsuggestion (sgid, sgtitle, sgauthor, sgisbn, sgpublisher, sgyear, sgedition, sgquantity, sgprice, sgnetprice, sgreason, sgdate, sgtime, sgstatus, confirmflag, sgrepeatflag, suggestuserid, locationid, mattypeid, mediatype, langcode, prioid, upid, unit) values (36, 'การสงวนรักษาหนังสือหายาก', 'ผู้แต่ง', '', 2, '2568', '1', 3, 300, 300, 'อ่านประกอบ', '25691220', '100000', 1, 1, 0, 2001, 1, 1, 0, 'tha', 3, 1, 'เล่ม')")
+        Dim acqbibid = OrderTitle("36")
+        ReceiveTitle(acqbibid, "RC013", "1")
+        db.Execute("update lib_acqitem set upid = 2 where acqitemid = :i", New SQLParam(":i", Scalar("select max(acqitemid) from lib_acqitem where acqbibid = :b and processid = 603", New SQLParam(":b", acqbibid))))
+        Dim screen = Open("receipt")
+        Run("OK", Sub() Field(Of TabControl)(screen, "TabControl1").SelectedIndex = 1)
+        Dim asked = ReceiveTitle(acqbibid, "RC014", screen:=screen, page:="recp2")
+        screen.Close()
+        ' The three copies are charged their 900 (it was 1,500: each copy inspected again was charged
+        ' on both units).
+        Assert.True(Scalar("select count(*) from lib_acqitem where acqbibid = :b and processid = 602", New SQLParam(":b", acqbibid)) = "3", String.Join(" | ", asked))
+        Assert.Equal(-900D, CDec(Scalar("select sum(realamount) from lib_acqtransaction where tstypeid = 10 and acqitemid in (select acqitemid from lib_acqitem where acqbibid = :b)", New SQLParam(":b", acqbibid))))
     End Sub
 
     <Fact>
