@@ -225,10 +225,14 @@ Partial Public Class UcNoReceiptOrder
                                     End If
                                     dt_UPID.Rows(0).Item("balance") = CDbl(dt_UPID.Rows(0).Item("balance").ToString()) - CDbl(dgvRow.Cells("ColInvoicePrice1").Value.ToString())
                                 Else
-                                    Dim countUPID As Integer = dt_UPID.Rows.Count
                                     Dim Multi As Double = CDbl(dgvRow.Cells("ColInvoicePrice1").Value.ToString())
-                                    Dim Division As Double = Multi / countUPID
+                                    Dim Division As Double = Multi
+                                    cmd.CommandText = "select upid from lib_acqitem where acqitemid=:pacqitemid"
+                                    cmd.Parameters.Add("pacqitemid", itId)
+                                    Dim itemupid As String = Convert.ToString(cmd.ExecuteScalar())
+                                    cmd.Parameters.Clear()
                                     For idx As Integer = 0 To dt_UPID.Rows.Count - 1
+                                        If dt_UPID.Rows(idx).Item("upid").ToString() <> itemupid Then Continue For
                                         If dt_UPID.Rows.Count > 0 Then
                                             Dim upid As String = dt_UPID.Rows(idx).Item("upid").ToString()
                                             Dim BudgetStatus As String = dt_UPID.Rows(idx).Item("status").ToString()
@@ -282,7 +286,7 @@ Partial Public Class UcNoReceiptOrder
                                             End If
                                         End If
                                         If CDbl(dgvRow.Cells("ColPrice1").Value.ToString()) > CDbl(dgvRow.Cells("ColInvoicePrice1").Value.ToString()) Then
-                                            DiffMoneychk = (dgvRow.Cells("ColPrice1").Value.ToString() - dgvRow.Cells("ColInvoicePrice1").Value.ToString()) / countUPID
+                                            DiffMoneychk = dgvRow.Cells("ColPrice1").Value.ToString() - dgvRow.Cells("ColInvoicePrice1").Value.ToString()
                                             'เท่ากับตามงบกัน
                                             strSQL = objPolicy.INSERT_TRANSACTION(itId.ToString(), dt_UPID.Rows(idx).Item("unitid").ToString(), dt_UPID.Rows(idx).Item("budgetid").ToString(), Division, 10, excno, "ตรวจรับ", cmd, dt_UPID.Rows(idx).Item("upid").ToString(), False)
                                             cmd.CommandText = strSQL
@@ -298,7 +302,7 @@ Partial Public Class UcNoReceiptOrder
                                             cmd.CommandText = strSQL
                                             cmd.ExecuteNonQuery()
                                         ElseIf CDbl(dgvRow.Cells("ColPrice1").Value.ToString()) < CDbl(dgvRow.Cells("ColInvoicePrice1").Value.ToString()) Then
-                                            DiffMoneychk = (dgvRow.Cells("ColInvoicePrice1").Value.ToString() - dgvRow.Cells("ColPrice1").Value.ToString()) / countUPID
+                                            DiffMoneychk = dgvRow.Cells("ColInvoicePrice1").Value.ToString() - dgvRow.Cells("ColPrice1").Value.ToString()
                                             'เท่ากับตามงบกัน
                                             strSQL = objPolicy.INSERT_TRANSACTION(itId.ToString(), dt_UPID.Rows(idx).Item("unitid").ToString(), dt_UPID.Rows(idx).Item("budgetid").ToString(), Division, 10, excno, "ตรวจรับ", cmd, dt_UPID.Rows(idx).Item("upid").ToString(), False)
                                             cmd.CommandText = strSQL
