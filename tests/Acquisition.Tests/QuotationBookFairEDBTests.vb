@@ -598,4 +598,39 @@ Public Class QuotationBookFairEDBTests
         ' Set aside, out of the other quotation tests' lists.
         db.Execute("update lib_acqitem set processid = 99 where acqbibid in (" & bibs(0) & ", " & bibs(1) & ")")
     End Sub
+
+    <Fact>
+    Public Sub A13_TitlesOfTwoClosedRequestsEndedTogether()
+        ' Two requests, one title each, whose time for offers has passed with no offer compared.
+        Dim qtids As New List(Of String)
+        For Each title In {"Cc Closed First", "Dd Closed Second"}
+            Dim q = Scalar("select nvl(max(qtid), 0) + 1 from lib_acqquotation")
+            Dim b = Scalar("select nvl(max(acqbibid), 0) + 1 from lib_acqbib")
+            db.Execute("insert into lib_acqbib (acqbibid, title, author, publisherid, prioid, mattypeid, repeatflag) values (:b, :t, 'Writer', 2, 3, 1, 0)", New SQLParam(":b", b), New SQLParam(":t", title))
+            db.Execute("insert into lib_acqitem (acqitemid, acqbibid, vdid, processid, upid, locationid, acqtypeid) select nvl(max(acqitemid), 0) + 1, :b, 1, 401, 1, 1, 2 from lib_acqitem", New SQLParam(":b", b))
+            db.Execute("insert into lib_acqquotationlist (qtid, acqitemid, qtflag) select :q, max(acqitemid), 0 from lib_acqitem", New SQLParam(":q", q))
+            db.Execute("insert into lib_acqquotation (qtid, qunumber, qtenddate, qtflag, printflag) values (:q, :n, '25600101', 0, 1)", New SQLParam(":q", q), New SQLParam(":n", "Q-" & title.Substring(0, 2)))
+            db.Execute("insert into lib_acqsendquo (qtid, vdid, qtflag) values (:q, 1, 0)", New SQLParam(":q", q))
+            qtids.Add(q)
+        Next
+        Dim form As Form = Nothing
+        Session.Answering("OK", Sub()
+                                    menu.CallShortcut("Acquisition.FrmQuotation", New String() {})
+                                    form = BelsaVik.PublicVar.MainForm.ActiveMdiChild
+                                End Sub)
+        ' Compare prices, then its page of requests closed without a comparison.
+        Session.Answering("OK", Sub() Session.Find(Of TabControl)(form, "TabControl1").SelectedIndex = 2)
+        Dim closed = Page(form, "TabControl2", 2)
+        For Each r As DataGridViewRow In Session.Find(Of DataGridView)(closed, "dgvCompareResource").Rows
+            If qtids.Contains(CStr(r.Cells("Colqtid").Value)) Then r.Cells(0).Value = True
+        Next
+        Dim asked = Run("Yes", Sub() Session.Raise(closed, "btnEnd_Click", Nothing, EventArgs.Empty))
+        ' Both requests' titles are ended (the second was looked for on the first request and kept).
+        Dim items = "select acqitemid from lib_acqquotationlist where qtid in (" & String.Join(", ", qtids) & ")"
+        Assert.True(Scalar("select count(*) from lib_acqquotationlist where qtflag = 3 and qtid in (" & String.Join(", ", qtids) & ")") = "2", String.Join(" | ", asked))
+        Assert.Equal("2", Scalar("select count(*) from lib_acqitem where processid = 4 and acqitemid in (" & items & ")"))
+        form.Close()
+        ' Set aside, out of the other quotation tests' lists.
+        db.Execute("update lib_acqitem set processid = 99 where acqitemid in (" & items & ")")
+    End Sub
 End Class
