@@ -597,14 +597,15 @@ Public Class AcqJobTests
 
     <Fact>
     Public Sub A14_CopiesOfTwoUnitsReceivedChargeEachCopyOnce()
-        ' Two copies of 500, the second bought on the Faculty of Science's budget.
-        db.Execute("insert into lib_acqsuggestion (sgid, sgtitle, sgauthor, sgisbn, sgpublisher, sgyear, sgedition, sgquantity, sgprice, sgnetprice, sgreason, sgdate, sgtime, sgstatus, confirmflag, sgrepeatflag, suggestuserid, locationid, mattypeid, mediatype, langcode, prioid, upid, unit) values (34, 'การบริหารงานเทคนิคห้องสมุด', 'ผู้แต่ง', '', 2, '2568', '1', 2, 500, 500, 'อ่านประกอบ', '25691220', '100000', 1, 1, 0, 2001, 1, 1, 0, 'tha', 3, 1, 'เล่ม')")
+        ' Three copies of 500, the last bought on the Faculty of Science's budget.
+        db.Execute("insert into lib_acqsuggestion (sgid, sgtitle, sgauthor, sgisbn, sgpublisher, sgyear, sgedition, sgquantity, sgprice, sgnetprice, sgreason, sgdate, sgtime, sgstatus, confirmflag, sgrepeatflag, suggestuserid, locationid, mattypeid, mediatype, langcode, prioid, upid, unit) values (34, 'การบริหารงานเทคนิคห้องสมุด', 'ผู้แต่ง', '', 2, '2568', '1', 3, 500, 500, 'อ่านประกอบ', '25691220', '100000', 1, 1, 0, 2001, 1, 1, 0, 'tha', 3, 1, 'เล่ม')")
         Dim acqbibid = OrderTitle("34")
         db.Execute("update lib_acqitem set upid = 2 where acqitemid = :i", New SQLParam(":i", Scalar("select max(acqitemid) from lib_acqitem where acqbibid = :b", New SQLParam(":b", acqbibid))))
         Dim asked = ReceiveTitle(acqbibid, "RC011")
-        ' The two copies are charged their 1,000 between the units (it was 2,000: each copy was
-        ' charged the price of both).
-        Assert.True(CDec(Scalar("select sum(realamount) from lib_acqtransaction where tstypeid = 10 and acqitemid in (select acqitemid from lib_acqitem where acqbibid = :b)", New SQLParam(":b", acqbibid))) = -1000D, String.Join(" | ", asked))
+        ' The three copies are charged their 1,500, each on its own unit (it was 4,500: each copy
+        ' was charged the price of all three, shared over both units).
+        Assert.True(CDec(Scalar("select sum(realamount) from lib_acqtransaction where tstypeid = 10 and acqitemid in (select acqitemid from lib_acqitem where acqbibid = :b)", New SQLParam(":b", acqbibid))) = -1500D, String.Join(" | ", asked))
+        Assert.Equal(-500D, CDec(Scalar("select sum(realamount) from lib_acqtransaction where tstypeid = 10 and upid = 2 and acqitemid in (select acqitemid from lib_acqitem where acqbibid = :b)", New SQLParam(":b", acqbibid))))
     End Sub
 
     <Fact>
