@@ -96,7 +96,7 @@ Public Class FrmBookFairPreview
                 txtPage.Enabled = True
             Else
                 txtPage.Text = pageNo + 1
-                txtPage.Enabled = True
+                txtPage.Enabled = False
             End If
             'enable or disable ปุ่ม navigation
             If (pageNo = 0) Then

@@ -339,7 +339,7 @@ Partial Public Class FrmSelectAcq
                 txtPage.Enabled = True
             Else
                 txtPage.Text = pageNo + 1
-                txtPage.Enabled = True
+                txtPage.Enabled = False
             End If
 
             If pageNo = 0 Then

@@ -472,7 +472,7 @@ Partial Public Class FrmSuggestion
                 Me.txtPage.Enabled = True
             Else
                 Me.txtPage.Text = CType(pageNo + 1, String)
-                Me.txtPage.Enabled = True
+                Me.txtPage.Enabled = False
             End If
             ' The first page is index 0, so First and Prev are disabled there.
             If pageNo = 0 Then

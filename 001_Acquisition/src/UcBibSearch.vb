@@ -199,7 +199,7 @@ Public Class UcBibSearch
                 txtPage.Enabled = True
             Else
                 txtPage.Text = CStr(pageNo + 1)
-                txtPage.Enabled = True
+                txtPage.Enabled = False
             End If
 
             If pageNo = 0 Then

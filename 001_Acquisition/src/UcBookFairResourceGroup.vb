@@ -201,7 +201,7 @@ Public Class UcBookFairResourceGroup
                 txtPage.Enabled = True
             Else
                 txtPage.Text = pageNo + 1
-                txtPage.Enabled = True
+                txtPage.Enabled = False
             End If
 
             '*กำหนด button

@@ -356,7 +356,7 @@ Public Class UcComplimentReceipt
                 txtPage.Enabled = True
             Else
                 txtPage.Text = CStr(pageNo + 1)
-                txtPage.Enabled = True
+                txtPage.Enabled = False
             End If
 
             ' First and Prev are disabled on page 0, so btnPrev never starts from page 0.

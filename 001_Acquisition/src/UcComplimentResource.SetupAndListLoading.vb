@@ -195,7 +195,7 @@ Partial Public Class UcComplimentResource
                 Me.txtPage.Enabled = True
             Else
                 Me.txtPage.Text = CStr(pageNo + 1)
-                Me.txtPage.Enabled = True
+                Me.txtPage.Enabled = False
             End If
             If pageNo = 0 Then
                 btnFirst.Enabled = False

@@ -233,7 +233,7 @@ Partial Public Class UcManageMember
                 txtPage.Enabled = True
             Else
                 txtPage.Text = pageNo + 1
-                txtPage.Enabled = True
+                txtPage.Enabled = False
             End If
 
 

@@ -235,7 +235,7 @@ Public Class UcOrderBookFair
                 txtPage.Enabled = True
             Else
                 txtPage.Text = pageNo + 1
-                txtPage.Enabled = True
+                txtPage.Enabled = False
             End If
             If pageNo = 0 Then
                 btnFirst.Enabled = False

@@ -197,13 +197,13 @@ Public Class UcPOCreateDoc
 
 
             lblAllpage.Text = "/" & pageCount
-            ' Both branches do the same thing, so txtPage is always enabled.
+            ' The page box is enabled only when there is more than one page.
             If pageCount > 1 Then
                 txtPage.Text = pageNo + 1
                 txtPage.Enabled = True
             Else
                 txtPage.Text = pageNo + 1
-                txtPage.Enabled = True
+                txtPage.Enabled = False
             End If
 
             If pageNo = 0 Then

@@ -103,7 +103,7 @@ Partial Public Class UcQuotationResponse
                 txtPage.Enabled = True
             Else
                 txtPage.Text = pageNo + 1
-                txtPage.Enabled = True
+                txtPage.Enabled = False
             End If
 
 

@@ -160,7 +160,7 @@ Public Class UcReceiptOther
                 txtPage.Enabled = True
             Else
                 txtPage.Text = CType(pageNo + 1, Integer)
-                txtPage.Enabled = True
+                txtPage.Enabled = False
             End If
             If pageNo = 0 Then
                 btnFirst.Enabled = False

@@ -440,7 +440,7 @@ Public Class UcResourceSearch
                 txtPage.Enabled = True
             Else
                 txtPage.Text = CStr(pageNo + 1)
-                txtPage.Enabled = True
+                txtPage.Enabled = False
             End If
 
 

@@ -62,7 +62,7 @@ Partial Public Class UcThanksResource
                 txtPage.Enabled = True
             Else
                 txtPage.Text = pageNo + 1
-                txtPage.Enabled = True
+                txtPage.Enabled = False
             End If
             ' Page 0 is the first page, so First and Prev are off there.
             If pageNo = 0 Then

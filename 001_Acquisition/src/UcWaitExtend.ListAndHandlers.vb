@@ -84,7 +84,7 @@ Partial Public Class UcWaitExtend
                 txtPage.Enabled = True
             Else
                 txtPage.Text = CStr(pageNo + 1)
-                txtPage.Enabled = True
+                txtPage.Enabled = False
             End If
             If pageNo = 0 Then
                 btnFirst.Enabled = False
