@@ -75,7 +75,7 @@ Partial Public Class FrmCirPatronPay
             txtPage.Enabled = True
         Else
             txtPage.Text = pageNo + 1
-            txtPage.Enabled = True
+            txtPage.Enabled = False
         End If
 
         If pageNo = 0 Then 'หน้าแรก ก็ปิดปุ่ม ==> ไปหน้าแรก , หน้าก่อนหน้า

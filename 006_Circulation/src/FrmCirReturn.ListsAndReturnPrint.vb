@@ -214,7 +214,7 @@ Partial Public Class FrmCirReturn
             txtPage.Enabled = True
         Else
             txtPage.Text = CStr(pageNo + 1)
-            txtPage.Enabled = True
+            txtPage.Enabled = False
         End If
         If pageNo = 0 Then
             btnFirstPage.Enabled = False

@@ -539,7 +539,7 @@ Public Class FrmCirWarningRfine
             txtPage.Enabled = True
         Else
             txtPage.Text = pageNo + 1
-            txtPage.Enabled = True
+            txtPage.Enabled = False
         End If
 
         If pageNo = 0 Then
