@@ -496,7 +496,7 @@ Public Class FrmCardLot
             txtpage.Enabled = True
         Else
             txtpage.Text = pageNo + 1
-            txtpage.Enabled = True
+            txtpage.Enabled = False
         End If
         If pageNo = 0 Then
             btnFirstPage.Enabled = False

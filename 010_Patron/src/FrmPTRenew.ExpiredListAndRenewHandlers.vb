@@ -302,7 +302,7 @@ Partial Public Class FrmPTRenew
             txtPagee.Enabled = True
         Else
             txtPagee.Text = pageNoe + 1
-            txtPagee.Enabled = True
+            txtPagee.Enabled = False
         End If
         ' On the first page Prev and First are disabled, which keeps pageNoe from going below zero
         ' through btnPrve.

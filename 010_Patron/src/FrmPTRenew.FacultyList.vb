@@ -148,7 +148,7 @@ Partial Public Class FrmPTRenew
             txtfacPage.Enabled = True
         Else
             txtfacPage.Text = fpageNo + 1
-            txtfacPage.Enabled = True
+            txtfacPage.Enabled = False
         End If
 
         If fpageNo = 0 Then

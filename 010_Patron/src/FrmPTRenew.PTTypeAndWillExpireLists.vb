@@ -254,7 +254,7 @@ Partial Public Class FrmPTRenew
             txtPage.Enabled = True
         Else
             txtPage.Text = pageNo + 1
-            txtPage.Enabled = True
+            txtPage.Enabled = False
         End If
         If pageNo = 0 Then
             btnFirstPage.Enabled = False
@@ -453,7 +453,7 @@ Partial Public Class FrmPTRenew
             txttPage.Enabled = True
         Else
             txttPage.Text = tpageNo + 1
-            txttPage.Enabled = True
+            txttPage.Enabled = False
         End If
         If tpageNo = 0 Then
             btntFirstPage.Enabled = False
