@@ -252,7 +252,7 @@ Public Class DlgItemTransaction
 
         Else
             txtPage.Text = (pageNo + 1)
-            txtPage.Enabled = True
+            txtPage.Enabled = False
         End If
 
         If pageNo = 0 Then

@@ -312,14 +312,14 @@ Public Class UcPOCirAddItemclassFineType
         End If
 
         lblAllpage.Text = "/" & pageCount
-        ' Both branches set the same values. When there are no rows, pageCount is 0, the label
-        ' reads "/0" and the box shows 1.
+        ' The page box is enabled only when there is more than one page. When there are no rows,
+        ' pageCount is 0, the label reads "/0" and the box shows 1.
         If pageCount > 1 Then
             txtPage.Text = CStr(pageNo + 1)
             txtPage.Enabled = True
         Else
             txtPage.Text = CStr(pageNo + 1)
-            txtPage.Enabled = True
+            txtPage.Enabled = False
         End If
         If pageNo = 0 Then
             btnFirstPage.Enabled = False
