@@ -281,9 +281,10 @@ Public Class FrmBookFairPreview
     Private Sub txtPage_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPage.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
-                If Not IsNumeric(txtPage.Text) Then Exit Sub
+                Dim page As Integer
+                If Not Integer.TryParse(txtPage.Text, page) Then Exit Sub
                 Cursor = Cursors.WaitCursor
-                Load_Data(CInt(txtPage.Text) - 1, myDT)
+                Load_Data(page - 1, myDT)
                 Cursor = Cursors.Default
         End Select
     End Sub

@@ -303,11 +303,12 @@ Partial Public Class FrmSelectAcq
     Private Sub txtPage_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPage.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
-                If txtPage.Text = "" Then Exit Sub
+                Dim page As Integer
+                If Not Integer.TryParse(txtPage.Text, page) Then Exit Sub
                 Me.Cursor = Cursors.WaitCursor
                 ' Pages are zero-based in Load_ACQITEM, so typing 3 and pressing Enter loads index
                 ' 2.
-                Load_ACQITEM(Math.Max(CInt(txtPage.Text) - 1, 0))
+                Load_ACQITEM(Math.Max(page - 1, 0))
                 Me.Cursor = Cursors.Default
         End Select
     End Sub

@@ -426,9 +426,10 @@ Public Class UcBibSearch
     Private Sub txtPage_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPage.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
-                If txtPage.Text = "" Then Exit Sub
+                Dim page As Integer
+                If Not Integer.TryParse(txtPage.Text, page) Then Exit Sub
                 Me.Cursor = Cursors.WaitCursor
-                Load_ReportDoc(Math.Max(CInt(txtPage.Text) - 1, 0))
+                Load_ReportDoc(Math.Max(page - 1, 0))
                 Me.Cursor = Cursors.Default
         End Select
     End Sub

@@ -481,10 +481,11 @@ Public Class UcBookFairResourceGroup
     Private Sub txtPage_KeyDown(sender As Object, e As KeyEventArgs) Handles txtPage.KeyDown
         Select Case e.KeyCode
             Case Windows.Forms.Keys.Enter
-                If txtPage.Text = "" Then Exit Sub
+                Dim page As Integer
+                If Not Integer.TryParse(txtPage.Text, page) Then Exit Sub
                 Me.Cursor = Cursors.WaitCursor
                 ' Entered numbers are one-based; Load_ACQITEM takes a zero-based page.
-                Load_ACQITEM(Math.Max(CInt(txtPage.Text) - 1, 0))
+                Load_ACQITEM(Math.Max(page - 1, 0))
                 Me.Cursor = Cursors.Default
         End Select
     End Sub

@@ -558,7 +558,8 @@ Partial Public Class UcNoSuggestion
     End Sub
 
     Private Sub txtPage_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtPage.KeyDown
-        If e.KeyCode = Keys.Enter AndAlso IsNumeric(txtPage.Text) Then Load_Suggestion(Math.Max(CInt(txtPage.Text) - 1, 0))
+        Dim page As Integer
+        If e.KeyCode = Keys.Enter AndAlso Integer.TryParse(txtPage.Text, page) Then Load_Suggestion(Math.Max(page - 1, 0))
     End Sub
 
     Private Sub txtPage_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtPage.KeyPress

@@ -228,10 +228,11 @@ Public Class UcReceiptOther
     Private Sub txtPage_KeyDown(sender As Object, e As KeyEventArgs) Handles txtPage.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
-                If txtPage.Text = "" Then Exit Sub
+                Dim page As Integer
+                If Not Integer.TryParse(txtPage.Text, page) Then Exit Sub
                 Me.Cursor = Cursors.WaitCursor
                 ' Jumps within the rows already in EDT without querying again.
-                Load_OtherExamine(Math.Max(CInt(txtPage.Text) - 1, 0))
+                Load_OtherExamine(Math.Max(page - 1, 0))
                 Me.Cursor = Cursors.Default
         End Select
     End Sub

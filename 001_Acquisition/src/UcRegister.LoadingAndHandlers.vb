@@ -129,7 +129,8 @@ Partial Public Class UcRegister
     End Sub
 
     Private Sub txtPage_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtPage.KeyDown
-        If e.KeyCode = Keys.Enter AndAlso IsNumeric(txtPage.Text) Then Load_ACQITEM(CInt(txtPage.Text) - 1)
+        Dim page As Integer
+        If e.KeyCode = Keys.Enter AndAlso Integer.TryParse(txtPage.Text, page) Then Load_ACQITEM(page - 1)
     End Sub
 
     Private Sub txtPage_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtPage.KeyPress

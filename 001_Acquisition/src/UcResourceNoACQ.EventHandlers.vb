@@ -192,10 +192,11 @@ Partial Public Class UcResourceNoACQ
     Private Sub txtPage_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPage.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
-                If txtPage.Text.Trim = "" Then Exit Sub
+                Dim page As Integer
+                If Not Integer.TryParse(txtPage.Text, page) Then Exit Sub
                 Me.Cursor = Cursors.WaitCursor
                 ' The page box is 1-based, while Load_ACQITEM takes a 0-based index.
-                Load_ACQITEM(CType(txtPage.Text, Integer) - 1)
+                Load_ACQITEM(page - 1)
                 Me.Cursor = Cursors.Default
         End Select
     End Sub

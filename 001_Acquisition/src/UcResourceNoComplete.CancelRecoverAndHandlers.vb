@@ -638,11 +638,12 @@ Partial Public Class UcResourceNoComplete
     Private Sub txtPage_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPage.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
-                If txtPage.Text = "" Then Exit Sub
+                Dim page As Integer
+                If Not Integer.TryParse(txtPage.Text, page) Then Exit Sub
                 Me.Cursor = Cursors.WaitCursor
                 ' The page box is one-based for the user, and Load_ACQITEM takes a zero-based
                 ' page.
-                Load_ACQITEM(Math.Max(CInt(txtPage.Text) - 1, 0))
+                Load_ACQITEM(Math.Max(page - 1, 0))
                 Me.Cursor = Cursors.Default
         End Select
     End Sub

@@ -1069,12 +1069,13 @@ Public Class UcResourceSearch
     Private Sub txtPage_KeyDown(sender As Object, e As KeyEventArgs) Handles txtPage.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
-                If txtPage.Text = "" Then Exit Sub
+                Dim page As Integer
+                If Not Integer.TryParse(txtPage.Text, page) Then Exit Sub
                 Me.Cursor = Cursors.WaitCursor
                 ' txtPage is one-based while pageNo is zero-based, hence the minus one. A number
                 ' past the last page shows an empty grid, because the partial-page loop then has
                 ' no rows.
-                Call Load_ACQITEM(Math.Max(CInt(txtPage.Text) - 1, 0))
+                Call Load_ACQITEM(Math.Max(page - 1, 0))
                 Me.Cursor = Cursors.Default
             Case Else
 

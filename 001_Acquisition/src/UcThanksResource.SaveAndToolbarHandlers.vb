@@ -357,11 +357,12 @@ Partial Public Class UcThanksResource
     Private Sub txtPage_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPage.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
-                If txtPage.Text = "" Then Exit Sub
+                Dim page As Integer
+                If Not Integer.TryParse(txtPage.Text, page) Then Exit Sub
                 Me.Cursor = Cursors.WaitCursor
                 ' The page box is 1-based and Load_ComplimentItem takes a 0-based index, so typing
                 ' 3 loads index 2.
-                Load_ComplimentItem(Math.Max(CInt(txtPage.Text) - 1, 0))
+                Load_ComplimentItem(Math.Max(page - 1, 0))
                 Me.Cursor = Cursors.Default
 
 

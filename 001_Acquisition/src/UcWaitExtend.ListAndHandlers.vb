@@ -502,10 +502,11 @@ Partial Public Class UcWaitExtend
     Private Sub txtPage_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPage.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
-                If txtPage.Text = "" Then Exit Sub
+                Dim page As Integer
+                If Not Integer.TryParse(txtPage.Text, page) Then Exit Sub
                 Me.Cursor = Cursors.WaitCursor
                 ' The box shows pages starting at 1, and Load_ACQITEM expects them starting at 0.
-                Load_ACQITEM(Math.Max(CInt(txtPage.Text) - 1, 0))
+                Load_ACQITEM(Math.Max(page - 1, 0))
                 Me.Cursor = Cursors.Default
         End Select
     End Sub
