@@ -553,7 +553,8 @@ Partial Public Class FrmCirCheckout
         ShowhistoryPage(0)
     End Sub
     Private Sub txtPage_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtPage.KeyDown
-        If e.KeyCode = Keys.Enter AndAlso txtPage.Text.Trim <> "" Then ShowhistoryPage(CInt(txtPage.Text) - 1)
+        Dim page As Integer
+        If e.KeyCode = Keys.Enter AndAlso Integer.TryParse(txtPage.Text, page) Then ShowhistoryPage(page - 1)
     End Sub
     Private Sub txtPage_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtPage.KeyPress
         e.Handled = Not (Char.IsDigit(e.KeyChar) OrElse Char.IsControl(e.KeyChar))

@@ -509,11 +509,12 @@ Public Class FrmCirDD
     Private Sub txtpage_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtpage.KeyDown
         Dim page As Integer
         If e.KeyCode = Keys.Enter Then
-            If Trim(txtpage.Text) <> "" Then
+            Dim pageValue As Integer
+            If Integer.TryParse(txtpage.Text, pageValue) Then
                 ' A page number of 0 leaves page at its default of 0, which shows the first page.
                 ' txtpage shows one-based numbers.
-                If CInt(txtpage.Text) > 0 Then
-                    page = CInt(txtpage.Text) - 1
+                If pageValue > 0 Then
+                    page = pageValue - 1
                 End If
             Else
                 Exit Sub

@@ -547,7 +547,8 @@ Partial Public Class FrmCirDDList
     End Sub
 
     Private Sub txtPage_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtPage.KeyDown
-        If e.KeyCode = Keys.Enter AndAlso txtPage.Text.Trim <> "" Then ShowHistoryPage(CInt(txtPage.Text) - 1)
+        Dim page As Integer
+        If e.KeyCode = Keys.Enter AndAlso Integer.TryParse(txtPage.Text, page) Then ShowHistoryPage(page - 1)
     End Sub
 
     Private Sub txtPage_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtPage.KeyPress

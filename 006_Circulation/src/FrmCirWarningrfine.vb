@@ -476,11 +476,12 @@ Public Class FrmCirWarningRfine
     Private Sub txtPage_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPage.KeyDown
         Dim pgno As Integer
         If e.KeyCode = Keys.Enter Then
-            If Trim(txtPage.Text) = "" Then
+            Dim pageValue As Integer
+            If Not Integer.TryParse(txtPage.Text, pageValue) Then
                 Return
             Else
-                If CInt(txtPage.Text) > 0 Then
-                    pgno = CInt(txtPage.Text) - 1
+                If pageValue > 0 Then
+                    pgno = pageValue - 1
                 End If
             End If
             Me.Cursor = Cursors.WaitCursor
