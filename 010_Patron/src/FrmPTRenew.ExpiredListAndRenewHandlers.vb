@@ -225,11 +225,12 @@ Partial Public Class FrmPTRenew
     Private Sub txtPagee_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPagee.KeyDown
         If e.KeyCode = Keys.Enter Then
             Dim pagee1 As Integer
-            If Trim(txtPagee.Text) <> "" Then
-                If CInt(txtPagee.Text) > 0 Then
+            Dim pageValue As Integer
+            If Integer.TryParse(txtPagee.Text, pageValue) Then
+                If pageValue > 0 Then
                     ' The typed page is 1-based and is turned into a 0-based index. A value of 0
                     ' or less leaves pagee1 at 0, which shows the first page.
-                    pagee1 = CInt(txtPagee.Text) - 1
+                    pagee1 = pageValue - 1
                 End If
             Else
                 Exit Sub

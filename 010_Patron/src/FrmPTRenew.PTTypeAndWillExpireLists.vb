@@ -276,10 +276,11 @@ Partial Public Class FrmPTRenew
     Private Sub txtPage_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPage.KeyDown
         Dim inx As Integer
         If e.KeyCode = Keys.Enter Then
-            If Trim(txtPage.Text) <> "" Then
+            Dim pageValue As Integer
+            If Integer.TryParse(txtPage.Text, pageValue) Then
                 ' Zero leaves inx at 0, which shows the first page.
-                If CInt(txtPage.Text) > 0 Then
-                    inx = CInt(txtPage.Text) - 1
+                If pageValue > 0 Then
+                    inx = pageValue - 1
                 End If
             Else
                 Exit Sub
