@@ -186,10 +186,11 @@ Public Class FrmPOBibIndex
         If e.KeyCode = Keys.Enter Then
             ' A typed page below 1 becomes 1 and one above the last page becomes the last page.
             ' Text that is not a number puts the current page back.
-            If IsNumeric(tstPageNo.Text) Then
-                If CInt(tstPageNo.Text) <= 0 Then
+            Dim page As Integer
+            If Integer.TryParse(tstPageNo.Text, Globalization.NumberStyles.Number, Nothing, page) Then
+                If page <= 0 Then
                     tstPageNo.Text = "1"
-                ElseIf CInt(tstPageNo.Text) > pageMax Then
+                ElseIf page > pageMax Then
                     tstPageNo.Text = Math.Abs(pageMax).ToString("#,##0")
                 End If
                 pageNo = CInt(tstPageNo.Text)

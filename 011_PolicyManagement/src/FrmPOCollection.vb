@@ -245,12 +245,13 @@ Public Class FrmPOCollection
 
     Private Sub tstPageNo_KeyUp(sender As Object, e As KeyEventArgs) Handles tstPageNo.KeyUp
         If e.KeyCode = Windows.Forms.Keys.Enter Then
-            If IsNumeric(tstPageNo.Text) Then
+            Dim page As Integer
+            If Integer.TryParse(tstPageNo.Text, Globalization.NumberStyles.Number, Nothing, page) Then
                 ' Numbers outside 1 to pageMax are clamped before loading. Non-numeric input
                 ' restores the current page number instead.
-                If CInt(tstPageNo.Text) <= 0 Then
+                If page <= 0 Then
                     tstPageNo.Text = "1"
-                ElseIf CInt(tstPageNo.Text) > pageMax Then
+                ElseIf page > pageMax Then
                     tstPageNo.Text = Math.Abs(pageMax).ToString("#,##0")
                 End If
                 pageNo = CInt(tstPageNo.Text)

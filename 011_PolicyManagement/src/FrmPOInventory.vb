@@ -1095,9 +1095,10 @@ Public Class FrmPOInventory
     Private Sub tstPageNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tstPageNo.KeyUp
         If e.KeyCode = Keys.Enter Then
             ' Non-numeric text is replaced with the current page number.
-            If IsNumeric(tstPageNo.Text) Then
-                If pageNo <> CInt(tstPageNo.Text) Then
-                    pageNo = CInt(tstPageNo.Text)
+            Dim page As Integer
+            If Integer.TryParse(tstPageNo.Text, Globalization.NumberStyles.Number, Nothing, page) Then
+                If pageNo <> page Then
+                    pageNo = page
                     NavigatePage()
                 End If
             Else

@@ -200,12 +200,13 @@ Public Class FrmPOItemStatus
 
     Private Sub tstPageNo_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles tstPageNo.KeyUp
         If e.KeyCode = Keys.Return Then
-            If IsNumeric(tstPageNo.Text) Then
+            Dim page As Integer
+            If Integer.TryParse(tstPageNo.Text, Globalization.NumberStyles.Number, Nothing, page) Then
                 ' The typed page is clamped to 1..pageMax. Non-numeric text restores the current
                 ' page.
-                If CInt(tstPageNo.Text) <= 0 Then
+                If page <= 0 Then
                     tstPageNo.Text = "1"
-                ElseIf CInt(tstPageNo.Text) > pageMax Then
+                ElseIf page > pageMax Then
                     tstPageNo.Text = Math.Abs(pageMax).ToString("#,##0")
                 End If
                 pageNo = CInt(tstPageNo.Text)

@@ -421,10 +421,11 @@ Public Class FrmPOSrlAtTag
         If e.KeyCode = Keys.Enter Then
             ' A non-numeric entry puts back the current page number. A numeric entry is clamped to
             ' 1 to pageMax before loading.
-            If IsNumeric(tstPageNo.Text) Then
-                If CInt(tstPageNo.Text) <= 0 Then
+            Dim page As Integer
+            If Integer.TryParse(tstPageNo.Text, Globalization.NumberStyles.Number, Nothing, page) Then
+                If page <= 0 Then
                     tstPageNo.Text = "1"
-                ElseIf CInt(tstPageNo.Text) > pageMax Then
+                ElseIf page > pageMax Then
                     tstPageNo.Text = Math.Abs(pageMax).ToString("#,##0")
                 End If
                 pageNo = CInt(tstPageNo.Text)

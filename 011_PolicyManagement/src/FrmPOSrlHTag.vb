@@ -467,12 +467,13 @@ Public Class FrmPOSrlHTag
 
         Select Case e.KeyCode
             Case Keys.Enter, Keys.Return
-                If IsNumeric(tstPageNo.Text) Then
+                Dim page As Integer
+                If Integer.TryParse(tstPageNo.Text, Globalization.NumberStyles.Number, Nothing, page) Then
                     ' Page numbers typed by the user are limited to 1..pageMax before loading.
                     ' Text that is not numeric restores the current page number instead.
-                    If CInt(tstPageNo.Text) <= 0 Then
+                    If page <= 0 Then
                         tstPageNo.Text = "1"
-                    ElseIf CInt(tstPageNo.Text) > pageMax Then
+                    ElseIf page > pageMax Then
                         tstPageNo.Text = Math.Abs(pageMax).ToString("#,##0")
                     End If
                     pageNo = CInt(tstPageNo.Text)

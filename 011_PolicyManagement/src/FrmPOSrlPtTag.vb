@@ -250,12 +250,13 @@ Public Class FrmPOSrlPtTag
 
     Private Sub tstPageNo_KeyUp(sender As Object, e As KeyEventArgs) Handles tstPageNo.KeyUp
         If e.KeyCode = Keys.Enter Then
-            If IsNumeric(tstPageNo.Text) Then
+            Dim page As Integer
+            If Integer.TryParse(tstPageNo.Text, Globalization.NumberStyles.Number, Nothing, page) Then
                 ' Zero or negative goes to page 1 and anything above pageMax goes to the last
                 ' page. Non-numeric input restores the current page below.
-                If CInt(tstPageNo.Text) <= 0 Then
+                If page <= 0 Then
                     tstPageNo.Text = "1"
-                ElseIf CInt(tstPageNo.Text) > pageMax Then
+                ElseIf page > pageMax Then
                     tstPageNo.Text = Math.Abs(pageMax).ToString("#,##0")
                 End If
                 pageNo = CInt(tstPageNo.Text)

@@ -517,11 +517,12 @@ Public Class UcPOCirAddItemclassFineType
     Private Sub txtPage_KeyDown(sender As Object, e As KeyEventArgs) Handles txtPage.KeyDown
         If e.KeyCode = Keys.Enter Then
             Dim page As Integer
-            If Trim(txtPage.Text) <> "" Then
-                If CInt(txtPage.Text) > 0 Then
+            Dim pageValue As Integer
+            If Integer.TryParse(txtPage.Text, pageValue) Then
+                If pageValue > 0 Then
                     ' An entry of 0 leaves page at its default of 0, so the first page is shown.
                     ' An empty box does nothing.
-                    page = CInt(txtPage.Text) - 1
+                    page = pageValue - 1
                 End If
             Else
                 Exit Sub

@@ -590,13 +590,14 @@ Public Class UcPOCirPatron
 
     Private Sub txtPage_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtPage.KeyUp
         If e.KeyCode = Keys.Enter Then
-            If IsNumeric(txtPage.Text) = True Then
+            Dim page As Integer
+            If Integer.TryParse(txtPage.Text, Globalization.NumberStyles.Number, Nothing, page) Then
 
                 ' The typed page is clamped to 1..pageMax before loading. For example, 0 becomes
                 ' 1, and 9 with 3 pages becomes 3.
-                If CInt(txtPage.Text) <= 0 Then
+                If page <= 0 Then
                     txtPage.Text = "1"
-                ElseIf CInt(txtPage.Text) > pageMax Then
+                ElseIf page > pageMax Then
                     txtPage.Text = Math.Abs(pageMax).ToString("#,##0")
                 End If
                 pageNo = CInt(txtPage.Text)
