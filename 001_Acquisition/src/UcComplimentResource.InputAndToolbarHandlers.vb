@@ -189,7 +189,7 @@ Partial Public Class UcComplimentResource
                             pnlDetail.Controls.Clear()
                             objBook.Dispose()
                         End If
-                        objBook = New UcBook("view")
+                        objBook = New UcCMPBook("view")
                         ' The panel takes the new control's size before the control is docked to
                         ' fill it.
                         pnlDetail.Size = objBook.Size
