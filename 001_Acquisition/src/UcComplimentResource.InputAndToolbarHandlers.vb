@@ -182,11 +182,11 @@ Partial Public Class UcComplimentResource
             Select Case cmbMatType.SelectedValue.ToString
                 Case "1"
                     Try
+                        ' The panel is cleared before Dispose, so the old control leaves the
+                        ' panel before it is disposed and a new one is built on every
+                        ' selection.
+                        pnlDetail.Controls.Clear()
                         If objBook IsNot Nothing Then
-                            ' The panel is cleared before Dispose, so the old control leaves the
-                            ' panel before it is disposed and a new one is built on every
-                            ' selection.
-                            pnlDetail.Controls.Clear()
                             objBook.Dispose()
                         End If
                         objBook = New UcCMPBook("view")

@@ -119,10 +119,10 @@ Partial Public Class UcComplimentResource
 
             Case 1 ' หนังสือ
                 Try
+                    ' The panel is cleared and the old control of the same type is disposed
+                    ' before a new one is made, so only one detail control is ever hosted.
+                    pnlDetail.Controls.Clear()
                     If objBook IsNot Nothing Then
-                        ' The panel is cleared and the old control of the same type is disposed
-                        ' before a new one is made, so only one detail control is ever hosted.
-                        pnlDetail.Controls.Clear()
                         objBook.Dispose()
                     End If
 
@@ -140,8 +140,8 @@ Partial Public Class UcComplimentResource
 
             Case 4 ' แผนที่
                 Try
+                    pnlDetail.Controls.Clear()
                     If objMap IsNot Nothing Then
-                        pnlDetail.Controls.Clear()
                         objMap.Dispose()
                     End If
                     If mode = GlobalVar.EditMode.Edit Then objMap = New UcCMPMap("edit")
@@ -157,8 +157,8 @@ Partial Public Class UcComplimentResource
 
             Case 3, 5, 6, 7
                 Try
+                    pnlDetail.Controls.Clear()
                     If objMedia IsNot Nothing Then
-                        pnlDetail.Controls.Clear()
                         objMedia.Dispose()
                     End If
                     If mode = GlobalVar.EditMode.Edit Then objMedia = New UcCMPMedia("edit")
