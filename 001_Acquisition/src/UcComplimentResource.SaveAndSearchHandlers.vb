@@ -179,7 +179,7 @@ Partial Public Class UcComplimentResource
                 Dim ObjMap As AcqResourceType.Media
                 For Each ctrl As Control In pnlDetail.Controls
                     If TypeOf ctrl Is UserControl Then
-                        Dim uc As UcCMPMedia = CType(ctrl, UcCMPMedia)
+                        Dim uc As UcCMPMap = CType(ctrl, UcCMPMap)
                         With ObjMap
                             .TITLE = objClass.ReTextToInsert(uc.txtBookTitle.Text)
                             .AUTHOR = objClass.ReTextToInsert(uc.txtAuthor.Text)
