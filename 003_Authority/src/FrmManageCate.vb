@@ -204,9 +204,10 @@ Public Class FrmManageCate
                 strSQL &= " from LIB_AUTHCATEGORY"
                 ' The input is trimmed and lowercased so it compares with lower() on the stored
                 ' names.
-                strSQL &= " where lower(CATENAMETHAI) = '" & Trim(txtCateNameThai.Text.ToLower.Replace("'", "''")) & "'"
-                strSQL &= " or lower(CATENAMEENG) = '" & Trim(txtCateNameEng.Text.ToLower.Replace("'", "''")) & "' "
-                strSQL &= " and CATEID <> '" & Replace(CateID, "'", "''") & "'"
+                strSQL &= " where (lower(CATENAMETHAI) = '" & Trim(txtCateNameThai.Text.ToLower.Replace("'", "''")) & "'"
+                strSQL &= " or lower(CATENAMEENG) = '" & Trim(txtCateNameEng.Text.ToLower.Replace("'", "''")) & "') "
+                ' A new category has no id yet, and '' is NULL, which no row would pass.
+                If CateID <> "" Then strSQL &= " and CATEID <> '" & Replace(CateID, "'", "''") & "'"
 
                 dt = oExecute.GetRows(strSQL)
 
