@@ -186,8 +186,8 @@ Public Class FrmManageCate
 
 
                 strSQL = "update LIB_AUTHCATEGORY"
-                strSQL &= " set CATENAMETHAI = '" & txtCateNameThai.Text.Replace("'", "''").ToString & "'"
-                strSQL &= " , CATENAMEENG = '" & txtCateNameEng.Text.Replace("'", "''").ToString & "' "
+                strSQL &= " set CATENAMETHAI = '" & Trim(txtCateNameThai.Text.Replace("'", "''").ToString) & "'"
+                strSQL &= " , CATENAMEENG = '" & Trim(txtCateNameEng.Text.Replace("'", "''").ToString) & "' "
                 strSQL &= " , CATEDESC = '" & txtDescription.Text.Replace("'", "''").ToString & "'"
                 ' CATIMG is written only when a file was picked in this dialog. Otherwise the
                 ' stored name is kept.
