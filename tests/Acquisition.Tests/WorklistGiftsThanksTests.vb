@@ -236,6 +236,30 @@ Public Class WorklistGiftsThanksTests
         End Try
     End Sub
     <Fact>
+    Public Sub A16_GiftEditedAsAMapIsSaved()
+        Dim title = "Gift Map " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim form = Open("Node41")
+        Dim list = Field(Of TabPage)(form, "TabPage5").Controls(0)
+        Run("Yes", Sub() Session.Raise(list, "tsbNew_Click", Nothing, EventArgs.Empty),
+            New Dictionary(Of String, Action(Of Form)) From {{"DlgAddCompliment", NewGift(title)}})
+        Try
+            ' The officer picks the map type, then edits the gift's details and media type in the map panel.
+            Global.Acquisition.ComboValue.SelectValue(Field(Of ComboBox)(list, "cmbMatType"), 4)
+            Dim grid = Field(Of DataGridView)(list, "dgvSuggestion")
+            grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColitemTitle").Value).StartsWith(title)).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+            Session.Raise(list, "tsbEditDetail_Click", Nothing, EventArgs.Empty)
+            Dim map = Field(Of Panel)(list, "pnlDetail").Controls(0)
+            Session.Find(Of TextBox)(map, "txtBookTitle").Text = title & " map"
+            Global.Acquisition.ComboValue.SelectValue(Session.Find(Of ComboBox)(map, "cmbType"), 3)
+            Dim asked = Run("Yes", Sub() Session.Raise(list, "tabSave_Click", Nothing, EventArgs.Empty))
+            Assert.True(Scalar("select count(*) from lib_acqcmpresource where sgtitle = :t and mattypeid = 4", New SQLParam(":t", title & " map")) = "1", String.Join(" | ", asked))
+            form.Close()
+        Finally
+            ' Out of the donor's gifts that the other gift tests count.
+            db.Execute("delete from lib_acqcmpresource where sgtitle like :t", New SQLParam(":t", title & "%"))
+        End Try
+    End Sub
+    <Fact>
     Public Sub A16_GiftsImportedFromACsvWaitAsGifts()
         Dim tag = Guid.NewGuid.ToString("N").Substring(0, 6)
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "gifts" & tag & ".csv")
