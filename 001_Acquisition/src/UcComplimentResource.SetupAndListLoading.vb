@@ -188,6 +188,8 @@ Partial Public Class UcComplimentResource
                     Next
                 End If
                 dtSuggest = Nothing
+                ' Mono raised SelectionChanged before the rows' values were set: the current row's gift is read now.
+                dgvSuggestion_SelectionChanged(Nothing, EventArgs.Empty)
             End If
             Me.lblAllpage.Text = "/" & CStr(pageCount)
             If pageCount > 1 Then
