@@ -259,6 +259,29 @@ Public Class WorklistGiftsThanksTests
             db.Execute("delete from lib_acqcmpresource where sgtitle like :t", New SQLParam(":t", title & "%"))
         End Try
     End Sub
+
+    <Fact>
+    Public Sub A16_GiftEditedRightAfterTheListReloadsIsTheCurrentRowsGift()
+        Dim title = "Gift Current " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim form = Open("Node41")
+        Dim list = Field(Of TabPage)(form, "TabPage5").Controls(0)
+        For Each t In {title & " one", title & " two"}
+            Run("Yes", Sub() Session.Raise(list, "tsbNew_Click", Nothing, EventArgs.Empty),
+                New Dictionary(Of String, Action(Of Form)) From {{"DlgAddCompliment", NewGift(t)}})
+        Next
+        Try
+            ' Straight after the reload the officer edits the gift of the current row.
+            Dim current = CStr(Field(Of DataGridView)(list, "dgvSuggestion").CurrentRow.Cells("ColACQBIBID").Value)
+            Session.Raise(list, "tsbEditDetail_Click", Nothing, EventArgs.Empty)
+            Session.Find(Of TextBox)(Field(Of Panel)(list, "pnlDetail").Controls(0), "txtBookTitle").Text = title & " edited"
+            Dim asked = Run("Yes", Sub() Session.Raise(list, "tabSave_Click", Nothing, EventArgs.Empty))
+            Assert.True(Scalar("select count(*) from lib_acqcmpresource where sgtitle = :t and sgid = :s", New SQLParam(":t", title & " edited"), New SQLParam(":s", current)) = "1", String.Join(" | ", asked))
+            form.Close()
+        Finally
+            db.Execute("delete from lib_acqcmpresource where sgtitle like :t", New SQLParam(":t", title & "%"))
+        End Try
+    End Sub
+
     <Fact>
     Public Sub A16_GiftsImportedFromACsvWaitAsGifts()
         Dim tag = Guid.NewGuid.ToString("N").Substring(0, 6)
