@@ -177,12 +177,13 @@ Public NotInheritable Class FrmPreCatalog
     Private Sub tstCurrentPage_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles tstCurrentPage.KeyUp
         If e.KeyCode = Keys.Enter Then
             Me.Cursor = Cursors.WaitCursor
-            If IsNumeric(tstCurrentPage.Text) Then
+            Dim page As Integer
+            If Integer.TryParse(tstCurrentPage.Text, Globalization.NumberStyles.Number, Nothing, page) Then
                 ' The typed page is clamped to the range 1 to pageMax. Non-numeric input restores
                 ' the current page.
-                If CInt(tstCurrentPage.Text) <= 0 Then
+                If page <= 0 Then
                     tstCurrentPage.Text = "1"
-                ElseIf CInt(tstCurrentPage.Text) > pageMax Then
+                ElseIf page > pageMax Then
                     tstCurrentPage.Text = Math.Abs((pageMax)).ToString("#,##0")
                 End If
                 pageNo = tstCurrentPage.Text

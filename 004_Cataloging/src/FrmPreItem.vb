@@ -142,10 +142,11 @@ Public NotInheritable Class FrmPreItem
     Private Sub tstCurrentPage_KeyUp(sender As Object, e As KeyEventArgs) Handles tstCurrentPage.KeyUp
         If e.KeyCode = Keys.Enter Then
             Me.Cursor = Cursors.WaitCursor
-            If IsNumeric(tstCurrentPage.Text) Then
-                If CInt(tstCurrentPage.Text) <= 0 Then
+            Dim page As Integer
+            If Integer.TryParse(tstCurrentPage.Text, Globalization.NumberStyles.Number, Nothing, page) Then
+                If page <= 0 Then
                     tstCurrentPage.Text = "1"
-                ElseIf CInt(tstCurrentPage.Text) > pageMax Then
+                ElseIf page > pageMax Then
                     tstCurrentPage.Text = Math.Abs(pageMax).ToString("#,##0")
                 End If
                 pageNo = CInt(tstCurrentPage.Text)

@@ -411,11 +411,12 @@ Partial Public NotInheritable Class FrmSearch
 
   Private Sub tstPageNo_KeyUp(sender As Object, e As KeyEventArgs) Handles tstPageNo.KeyUp
     If e.KeyCode = Keys.Enter Then
-      If IsNumeric(tstPageNo.Text) Then
+      Dim page As Integer
+      If Integer.TryParse(tstPageNo.Text, Globalization.NumberStyles.Number, Nothing, page) Then
         ' Entered pages are clamped to 1..pageMax; non-numeric text reverts to the current page.
-        If CInt(tstPageNo.Text) <= 0 Then
+        If page <= 0 Then
           tstPageNo.Text = "1"
-        ElseIf CInt(tstPageNo.Text) > pageMax Then
+        ElseIf page > pageMax Then
           tstPageNo.Text = Math.Abs(pageMax).ToString("#,##0")
         End If
 

@@ -291,10 +291,11 @@ Public Class FrmZClient : Inherits BelsaVik._inheritForm
 
     Private Sub tstPageNo_KeyUp(sender As Object, e As KeyEventArgs) Handles tstPageNo.KeyUp
         If e.KeyCode = Keys.Enter Then
-            If IsNumeric(tstPageNo.Text) Then
-                If CInt(tstPageNo.Text) <= 0 Then
+            Dim page As Integer
+            If Integer.TryParse(tstPageNo.Text, Globalization.NumberStyles.Number, Nothing, page) Then
+                If page <= 0 Then
                     tstPageNo.Text = "1"
-                ElseIf CInt(tstPageNo.Text) > pageMax Then
+                ElseIf page > pageMax Then
                     ' Before any search pageMax is -1, so Abs gives 1. PerformSearch then exits
                     ' because there are no results.
                     tstPageNo.Text = Math.Abs(pageMax).ToString("#,##0")
