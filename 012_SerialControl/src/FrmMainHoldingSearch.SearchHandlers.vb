@@ -210,12 +210,13 @@ Partial Public Class FrmMainHoldingSearch
 
     Private Sub tstPageNo_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles tstPageNo.KeyUp
         If e.KeyCode <> Keys.Enter Then Exit Sub
-        If IsNumeric(tstPageNo.Text) Then
+        Dim page As Integer
+        If Integer.TryParse(tstPageNo.Text, Globalization.NumberStyles.Number, Nothing, page) Then
             ' Values of zero or less are reset to 1, and values above pageMax are clamped to it.
             ' pageMax is shown with thousands separators, for example 1234 as "1,234".
-            If Not CInt(tstPageNo.Text) > 0 Then
+            If Not page > 0 Then
                 tstPageNo.Text = "1"
-            ElseIf CInt(tstPageNo.Text) > pageMax Then
+            ElseIf page > pageMax Then
                 tstPageNo.Text = Math.Abs(pageMax).ToString("#,##0")
             End If
             If Not pageNo = CInt(tstPageNo.Text) Then

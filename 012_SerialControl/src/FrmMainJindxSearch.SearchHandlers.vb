@@ -361,10 +361,11 @@ Partial Public NotInheritable Class FrmMainJindxSearch
         If e.KeyCode = Keys.Enter Then
             ' Entries are clamped to the range 1 to pageMax. Text that is not a number is replaced
             ' with the current page. A request for the page already shown is not reloaded.
-            If IsNumeric(Me.tstPageNo.Text) Then
-                If CInt(Me.tstPageNo.Text) <= 0 Then
+            Dim page As Integer
+            If Integer.TryParse(Me.tstPageNo.Text, Globalization.NumberStyles.Number, Nothing, page) Then
+                If page <= 0 Then
                     Me.tstPageNo.Text = "1"
-                ElseIf CInt(Me.tstPageNo.Text) > Me.pageMax Then
+                ElseIf page > Me.pageMax Then
                     Me.tstPageNo.Text = Math.Abs(Me.pageMax).ToString("#,##0")
                 End If
                 If Not CInt(Me.tstPageNo.Text) = Me.pageNo Then

@@ -286,10 +286,11 @@ Partial Public NotInheritable Class FrmSearchfromIssue
     End Sub
     Private Sub tstPageNo_KeyUp(sender As Object, e As KeyEventArgs) Handles tstPageNo.KeyUp
         If e.KeyCode = Keys.Enter Then
-            If IsNumeric(tstPageNo.Text) Then
-                If CInt(tstPageNo.Text) <= 0 Then
+            Dim page As Integer
+            If Integer.TryParse(tstPageNo.Text, Globalization.NumberStyles.Number, Nothing, page) Then
+                If page <= 0 Then
                     tstPageNo.Text = "1"
-                ElseIf CInt(tstPageNo.Text) > pageMax Then
+                ElseIf page > pageMax Then
                     tstPageNo.Text = Math.Abs(pageMax).ToString("#,##0")
                 End If
                 If pageNo <> CInt(tstPageNo.Text) Then
