@@ -214,6 +214,9 @@ Public Class AuthorityJobTests
         Dim id = NewSubject("$a" & heading)
         Dim other = NewSubject("$a" & heading & "Elk")
         Dim worksheet = OpenRecord(id)
+        ' The worksheet finishes drawing first: the dialog's Load calls DoEvents, where a late
+        ' draw let the helper's timer reach the dialog before Load had made its return table.
+        Application.DoEvents()
         Dialogs.WithDialog(Of Authority.AuthFrmMangeLinkLang)(Sub() Session.Raise(worksheet, "btnLinkLang_Click", Nothing, EventArgs.Empty),
             Sub(d)
                 Dialogs.WithDialog(Of Authority.AuthFrmSearchSubject)(Sub() Session.Raise(d, "btnAddSubject_Click", Nothing, EventArgs.Empty),
