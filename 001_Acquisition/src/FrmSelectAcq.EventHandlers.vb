@@ -460,7 +460,6 @@ Partial Public Class FrmSelectAcq
                 Try
                     Me.pnlDetail.Controls.Clear()
                     If objBook IsNot Nothing Then
-                        Me.pnlDetail.Controls.Clear()
                         objBook.Dispose()
                     End If
                     objBook = New UcBook("new")
@@ -492,7 +491,6 @@ Partial Public Class FrmSelectAcq
                 Try
                     Me.pnlDetail.Controls.Clear()
                     If objComputer IsNot Nothing Then
-                        Me.pnlDetail.Controls.Clear()
                         objComputer.Dispose()
                     End If
                     objComputer = New UcComputerFile("new")

@@ -210,7 +210,6 @@ Partial Public Class UcComplimentResource
                                 ' controls included, before the map control is added.
                                 pnlDetail.Controls.Clear()
                                 If objMap IsNot Nothing Then
-                                    pnlDetail.Controls.Clear()
                                     objMap.Dispose()
                                 End If
                                 objMap = New UcCMPMap("view")
@@ -268,7 +267,6 @@ Partial Public Class UcComplimentResource
                                 ' other control stays in the panel.
                                 pnlDetail.Controls.Clear()
                                 If objMedia IsNot Nothing Then
-                                    pnlDetail.Controls.Clear()
                                     objMedia.Dispose()
                                 End If
                                 objMedia = New UcCMPMedia("view")

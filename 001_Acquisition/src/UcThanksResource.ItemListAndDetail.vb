@@ -291,7 +291,6 @@ Partial Public Class UcThanksResource
                             Try
                                 pnlDetail.Controls.Clear()
                                 If objMap IsNot Nothing Then
-                                    pnlDetail.Controls.Clear()
                                     ' Controls.Clear only removes the child, so Dispose releases
                                     ' the previous control.
                                     objMap.Dispose()
@@ -344,7 +343,6 @@ Partial Public Class UcThanksResource
                             Try
                                 pnlDetail.Controls.Clear()
                                 If objMedia IsNot Nothing Then
-                                    pnlDetail.Controls.Clear()
                                     objMedia.Dispose()
                                 End If
 
