@@ -491,9 +491,6 @@ Public Class FrmCreateCashBorrowing
                         lblWarning.Visible = True
                         btnSave.Enabled = False
                         lblWarning.Text = getMessage("วงเงินในการขอยืมเงินสดในแต่ละครั้ง ไม่เกิน {0} บาท", maxlimit.ToString("#,##0.00"))
-                    Else
-                        lblWarning.Visible = sum > curBTemp
-                        btnSave.Enabled = sum <= curBTemp
                     End If
                 End If
             End If
@@ -573,9 +570,6 @@ Public Class FrmCreateCashBorrowing
                         lblWarning.Visible = True
                         btnSave.Enabled = False
                         lblWarning.Text = getMessage("วงเงินในการขอยืมเงินสดในแต่ละครั้ง ไม่เกิน {0} บาท", maxlimit.ToString("#,##0.00"))
-                    Else
-                        lblWarning.Visible = sum > curBTemp
-                        btnSave.Enabled = sum <= curBTemp
                     End If
                 End If
             Else

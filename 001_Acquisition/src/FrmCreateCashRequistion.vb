@@ -495,9 +495,6 @@ Public Class FrmCreateCashRequistion
                         lblWarning.Visible = True
                         btnSave.Enabled = False
                         lblWarning.Text = getMessage("วงเงินในการขอเบิกเงินสดในแต่ละครั้ง ไม่เกิน {0} บาท", maxlimit.ToString("#,##0.00"))
-                    ElseIf sum <= curBTemp Then
-                        lblWarning.Visible = False
-                        btnSave.Enabled = True
                     End If
                 End If
 
@@ -562,9 +559,6 @@ Public Class FrmCreateCashRequistion
                         lblWarning.Visible = True
                         btnSave.Enabled = False
                         lblWarning.Text = getMessage("วงเงินในการขอเบิกเงินสดในแต่ละครั้ง ไม่เกิน {0} บาท", maxlimit.ToString("#,##0.00"))
-                    ElseIf sum <= curBTemp Then
-                        lblWarning.Visible = False
-                        btnSave.Enabled = True
                     End If
                 End If
             Else

@@ -12,7 +12,6 @@ Public Class FrmEDBApprove
     Dim _DOCID As String = ""
     Dim strSQL As String = ""
     Dim _TYPE As String = ""
-    Dim _AMOUNT As Double = 0.0
     Sub New(ByVal docid As String, ByVal type As String)
         ''This call is required by the Windows Form Designer.
         InitializeComponent()
@@ -46,10 +45,15 @@ Public Class FrmEDBApprove
             dgvApprove.Rows(i).Cells("Colapvreason").Value = ""
         Next
     End Sub
+    ''' <summary>
+    ''' The total price of the approved rows of budget unit upid.
+    ''' </summary>
+    Private Function ApprovedTotal(ByVal upid As String) As Double
+        Return dgvApprove.Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Cells("Colapprove").Value.ToString = "True" AndAlso r.Cells("ColUPID").Value.ToString = upid).Sum(Function(r) CDbl(r.Cells("ColEDBPRICE").Value.ToString))
+    End Function
     Private Sub Load_RenewalDetail()
         Try
             Dim tb As New DataTable
-            _AMOUNT = 0.0
             tb = objEDb.QueryEDBRenewalApprove(status, "", _DOCID, "", "9999", "9999", "", False, True)
             Dim i As Integer = 0
             dgvApprove.Rows.Clear()
@@ -60,9 +64,6 @@ Public Class FrmEDBApprove
                     ' CololdEDB. A null EDBPRICE becomes "" and CDbl throws, which leaves the grid
                     ' holding only the rows added before it.
                     dgvApprove.Rows.Add(CStr(False), (i + 1).ToString, .Rows(i).Item("EDBTITLE").ToString, CBool("True"), CBool("False"), "", .Rows(i).Item("EDBID").ToString, .Rows(i).Item("upid").ToString, CDbl(.Rows(i).Item("EDBPRICE").ToString), .Rows(i).Item("OLDEDBID").ToString)
-                    ' _AMOUNT is the sum of every loaded price, approved or not. For example, two
-                    ' rows at 3000 and 2000 give 5000.
-                    _AMOUNT += CDbl(.Rows(i).Item("EDBPRICE").ToString)
                 Next
             End With
             grbDetail.Text = "รายการฐานข้อมูลที่ขออนุมัติต่ออายุ"
@@ -75,7 +76,6 @@ Public Class FrmEDBApprove
     Private Sub Load_OrderDetail()
         Try
             Dim tb As New DataTable
-            _AMOUNT = 0.0
             ' The _DOCID filter limits the grid to the items of this one request document.
             tb = objEDb.QueryEDBApprove(status, "", _DOCID, "", "9999", False, "9999")
             Dim i As Integer = 0
@@ -83,7 +83,6 @@ Public Class FrmEDBApprove
             With tb
                 For i = 0 To .Rows.Count - 1
                     dgvApprove.Rows.Add(CStr(False), (i + 1).ToString, .Rows(i).Item("EDBTITLE").ToString, CBool("True"), CBool("False"), "", .Rows(i).Item("EDBID").ToString, .Rows(i).Item("upid").ToString, CDbl(.Rows(i).Item("EDBPRICE").ToString))
-                    _AMOUNT += CDbl(.Rows(i).Item("EDBPRICE").ToString)
                 Next
             End With
             grbDetail.Text = "รายการฐานข้อมูลที่ขออนุมัติจัดซื้อ"
@@ -96,8 +95,7 @@ Public Class FrmEDBApprove
         Try
             Dim tb As New DataTable
             ' Trial rows fill only the first seven columns, so ColUPID and ColEDBPRICE stay empty.
-            ' Save_ApproveTrial never reads them. _AMOUNT is not reset here because trial saving
-            ' does not use it.
+            ' Save_ApproveTrial never reads them.
             tb = objEDb.QueryEDBApproveTrial(status, "", _DOCID, "", "9999", False, "9999", "", True)
             Dim i As Integer = 0
             dgvApprove.Rows.Clear()
@@ -259,7 +257,7 @@ Public Class FrmEDBApprove
                                     MessageBox.Show(getMessage("งบประมาณ : ") & unit & vbCrLf & _
                                         getMessage("มีงบประมาณไม่เพียงพอในการอนุมัติสั่งซื้อ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                                     Return False
-                                ElseIf budgetbalance < dgvApprove.Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Cells("Colapprove").Value.ToString = "True" AndAlso r.Cells("ColUPID").Value.ToString = row.Cells("ColUPID").Value.ToString).Sum(Function(r) CDbl(r.Cells("ColEDBPRICE").Value.ToString)) Then
+                                ElseIf budgetbalance < ApprovedTotal(row.Cells("ColUPID").Value.ToString) Then
                                     MessageBox.Show(getMessage("งบประมาณ : ") & unit & vbCrLf & _
                                             getMessage("มีงบประมาณไม่เพียงพอในการอนุมัติสั่งซื้อ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                                     Return False
@@ -393,7 +391,7 @@ Public Class FrmEDBApprove
                                     MessageBox.Show(getMessage("งบประมาณ : ") & unit & vbCrLf & _
                                         getMessage("มีงบประมาณไม่เพียงพอในการอนุมัติสั่งซื้อ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                                     Return False
-                                ElseIf budgetbalance < dgvApprove.Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Cells("Colapprove").Value.ToString = "True" AndAlso r.Cells("ColUPID").Value.ToString = row.Cells("ColUPID").Value.ToString).Sum(Function(r) CDbl(r.Cells("ColEDBPRICE").Value.ToString)) Then
+                                ElseIf budgetbalance < ApprovedTotal(row.Cells("ColUPID").Value.ToString) Then
                                     MessageBox.Show(getMessage("งบประมาณ : ") & unit & vbCrLf & _
                                             getMessage("มีงบประมาณไม่เพียงพอในการอนุมัติสั่งซื้อ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                                     Return False

@@ -530,7 +530,7 @@ comp:
                                 End If
                                 ' Skips the division when PRICE is zero, which would otherwise
                                 ' divide by zero.
-                                If objBook.PRICE <> "0.00" And objBook.NETPRICE <> "0.00" AndAlso CDbl(objBook.PRICE) <> 0 Then
+                                If objBook.NETPRICE <> "0.00" AndAlso CDbl(objBook.PRICE) <> 0 Then
                                     ' Discount is a percentage of PRICE. For example, PRICE 200
                                     ' and NETPRICE 150 give (200 - 150) / 200 * 100 = "25.00".
                                     objBook.DISCOUNT = ((CDbl(objBook.PRICE) - CDbl(objBook.NETPRICE)) / CDbl(objBook.PRICE) * 100).ToString("###0.00")

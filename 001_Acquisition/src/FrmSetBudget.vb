@@ -222,8 +222,6 @@ Public Class FrmSetBudget
         dlgEdit.Text = "แก้ไขงบประมาณ"
         dlgEdit.ShowDialog()
         If dlgEdit.DialogResult = Windows.Forms.DialogResult.OK Then
-            Dim iedit As Object = DgvBudget.Rows(index).Cells(ColEdit.Name).Value
-            Dim iviewunit As Object = DgvBudget.Rows(index).Cells(ColViewUnit.Name).Value
             Dim ii As Integer = 0
             Dim htEdit As New Hashtable
             Dim curdate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True).ToString
@@ -243,8 +241,6 @@ Public Class FrmSetBudget
                 .Cells(ColCloseTime.Name).Value = acqRecord.ConTime(htEdit("CLOSETIME").ToString, "HHMM")
                 .Cells(ColStatus.Name).Value = htEdit("STATUS").ToString
                 .Cells(ColStatusName.Name).Value = htEdit("STATUSNAME").ToString
-                .Cells(ColEdit.Name).Value = iedit
-                .Cells(ColViewUnit.Name).Value = iviewunit
             End With
 
 
