@@ -786,8 +786,7 @@ Public Class Approve
         ' The left join keeps titles that have no history of types 1 or 2. Their createdate and
         ' createtime stay null.
         strSQL &= " left join  "
-        ' The latest date and the latest time are taken separately, so they may come from
-        ' different history rows.
+        ' The latest time is taken from the same history row as the latest date.
         strSQL &= " (select i.acqbibid,max(h.createdate) as createdate,substr(max(h.createdate || h.createtime), 9) as createtime from lib_acqcreatehistory h,lib_acqitem i"
         strSQL &= " where  i.acqitemid=h.acqitemid"
         strSQL &= " and h.CRTYPEID in (1,2) group by i.acqbibid"

@@ -89,25 +89,10 @@ Public Class FrmQuotation
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
                 End Try
-            ' The inner page TabControl2 is showing is rebuilt here; TabPage5 and TabPage6 are
-            ' rebuilt through TabControl2's own handler.
+            ' The inner page TabControl2 is showing is rebuilt, through TabControl2's own handler.
             Case 2
                 ''//ประมวลราคา
-                If TabControl2.SelectedIndex <> 0 Then
-                    TabControl2_SelectedIndexChanged(TabControl2, EventArgs.Empty)
-                    Exit Select
-                End If
-                Try
-                    If Not objCompare1 Is Nothing Then
-                        TabPage4.Controls.Clear()
-                        objCompare1.Dispose()
-                    End If
-                    objCompare1 = New UcCompareResource
-                    TabPage4.Controls.Add(objCompare1)
-                    objCompare1.Dock = DockStyle.Fill
-                Catch ex As Exception
-                    MessageBox.Show(ex.Message)
-                End Try
+                TabControl2_SelectedIndexChanged(TabControl2, EventArgs.Empty)
             ' Index 3 is TabPage7, since TabPage4 to TabPage6 sit inside TabControl2.
             Case 3
                 ''//ประวัติ
@@ -132,8 +117,8 @@ Public Class FrmQuotation
             Case 0
                 ''//ประกาศรับข้อเสนอ
                 Try
-                    ' Shares objCompare1 with case 2 of TabControl1, so either event replaces the
-                    ' same control.
+                    ' Case 2 of TabControl1 comes here too, so either event replaces the same
+                    ' control.
                     If Not objCompare1 Is Nothing Then
                         TabPage4.Controls.Clear()
                         objCompare1.Dispose()
