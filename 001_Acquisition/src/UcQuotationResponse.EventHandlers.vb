@@ -201,9 +201,7 @@ Partial Public Class UcQuotationResponse
         Select Case e.KeyCode
             Case Keys.Enter
                 Me.Cursor = Cursors.WaitCursor
-                isSaved = rdbREC.Checked
-                Query_QuotationDocument2(isSaved)
-                Load_Doc(0)
+                btnSearch_Click(sender, EventArgs.Empty)
                 Me.Cursor = Cursors.Default
         End Select
     End Sub
