@@ -72,35 +72,25 @@ Partial Public NotInheritable Class AuthFrmUCLink
                 ' ColRealCat, ColRealContent, ColRealAuthID and indicator columns take the target
                 ' record's values, so the heading returned to the caller is the target, not the
                 ' reference.
+                Dim dt2 As DataTable = Nothing
                 If dr("SEESTATUS").ToString = "1" Then
                     Dim db As New DbExecute
                     Dim param As New List(Of SQLParam)
-                    Dim dt2 As DataTable = Nothing
 
                     strSQL = "SELECT AUTHID, AUTHVIEWCATALOG, AUTHVIEWOPAC, AUTHINDC1, AUTHINDC2, AUTHLANG"
                     strSQL += " FROM LIB_AUTHMAIN WHERE AUTHID = :SEEID"
                     param.Add(New SQLParam(":SEEID", dr("seeid").ToString, OracleDbType.Varchar2, 100))
                     dt2 = db.GetRows(strSQL, param.ToArray)
-
-                    If dt2.Rows.Count > 0 Then
-                        viewopac = dr("authviewopac").ToString & " SEE: " & dt2.Rows(0).Item("AUTHVIEWOPAC").ToString
-                        viewcatalog = dr("AUTHVIEWCATALOG").ToString & " SEE: " & dt2.Rows(0).Item("AUTHVIEWCATALOG").ToString
-                        authIdValue = dr("AUTHID").ToString
-                        seecat = dt2.Rows(0).Item("AUTHVIEWCATALOG").ToString
-                        seeopac = dt2.Rows(0).Item("AUTHVIEWOPAC").ToString
-                        seeid1 = dt2.Rows(0).Item("AUTHID").ToString
-                        authindc1 = dt2.Rows(0).Item("AUTHINDC1").ToString
-                        authindc2 = dt2.Rows(0).Item("AUTHINDC2").ToString
-                    Else
-                        viewcatalog = dr("AUTHVIEWCATALOG").ToString
-                        viewopac = dr("authviewopac").ToString
-                        authIdValue = dr("AUTHID").ToString
-                        seecat = dr("AUTHVIEWCATALOG").ToString
-                        seeopac = dr("authviewopac").ToString
-                        seeid1 = dr("AUTHID").ToString
-                        authindc1 = dr("AUTHINDC1").ToString
-                        authindc2 = dr("AUTHINDC2").ToString
-                    End If
+                End If
+                If dt2 IsNot Nothing AndAlso dt2.Rows.Count > 0 Then
+                    viewopac = dr("authviewopac").ToString & " SEE: " & dt2.Rows(0).Item("AUTHVIEWOPAC").ToString
+                    viewcatalog = dr("AUTHVIEWCATALOG").ToString & " SEE: " & dt2.Rows(0).Item("AUTHVIEWCATALOG").ToString
+                    authIdValue = dr("AUTHID").ToString
+                    seecat = dt2.Rows(0).Item("AUTHVIEWCATALOG").ToString
+                    seeopac = dt2.Rows(0).Item("AUTHVIEWOPAC").ToString
+                    seeid1 = dt2.Rows(0).Item("AUTHID").ToString
+                    authindc1 = dt2.Rows(0).Item("AUTHINDC1").ToString
+                    authindc2 = dt2.Rows(0).Item("AUTHINDC2").ToString
                 Else
                     viewcatalog = dr("AUTHVIEWCATALOG").ToString
                     viewopac = dr("authviewopac").ToString

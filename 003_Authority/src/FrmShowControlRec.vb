@@ -120,43 +120,39 @@ Public Class FrmShowControlRec
                 strSQL = strSQL & " where BIBID = :rec_id"
                 strSQL = strSQL & " order by LINENUMBER ASC"
 
-                Dim DS_Control_Data As New DataSet
-                Try
-                    If Conn.State = ConnectionState.Closed Then Conn.Open()
-                    Cmd = New OracleCommand(strSQL, Conn)
-                    Cmd.Parameters.Add("rec_id", rec_id)
-                    Da = New OracleDataAdapter(Cmd)
-                    Da.Fill(DS_Control_Data, "ListBib")
-                Finally
-                    Conn.Close()
-                    If Da IsNot Nothing Then Da.Dispose()
-                    If Cmd IsNot Nothing Then Cmd.Dispose()
-                End Try
-                dt = DS_Control_Data.Tables("ListBib")
+                dt = FillByRecId(strSQL, rec_id)
             Case "article"
                 strSQL = "select  TAGID, INDICATOR1, INDICATOR2, SUBFIELD, AUTHLINK  "
                 strSQL = strSQL & " from LIB_SRLJTAGLIST"
                 strSQL = strSQL & " where JMARCID = :rec_id"
                 strSQL = strSQL & " order by LINENUMBER ASC"
 
-                Dim DS_Control_Data As New DataSet
-                Try
-                    If Conn.State = ConnectionState.Closed Then Conn.Open()
-                    Cmd = New OracleCommand(strSQL, Conn)
-                    Cmd.Parameters.Add("rec_id", rec_id)
-                    Da = New OracleDataAdapter(Cmd)
-                    Da.Fill(DS_Control_Data, "ListArticle")
-                Finally
-                    Conn.Close()
-                    If Da IsNot Nothing Then Da.Dispose()
-                    If Cmd IsNot Nothing Then Cmd.Dispose()
-                End Try
-                dt = DS_Control_Data.Tables("ListArticle")
+                dt = FillByRecId(strSQL, rec_id)
         End Select
 
         ' For a flag other than auth, bib or article, this returns whatever dt already holds,
         ' which is Nothing when called from the constructor.
         Return dt
+    End Function
+
+    ''' <summary>
+    ''' The rows of sql for record rec_id, read on Conn (the parallel database's connection), which
+    ''' is closed again whatever happens.
+    ''' </summary>
+    Private Function FillByRecId(ByVal sql As String, ByVal rec_id As String) As DataTable
+        Dim ds As New DataSet
+        Try
+            If Conn.State = ConnectionState.Closed Then Conn.Open()
+            Cmd = New OracleCommand(sql, Conn)
+            Cmd.Parameters.Add("rec_id", rec_id)
+            Da = New OracleDataAdapter(Cmd)
+            Da.Fill(ds, "List")
+        Finally
+            Conn.Close()
+            If Da IsNot Nothing Then Da.Dispose()
+            If Cmd IsNot Nothing Then Cmd.Dispose()
+        End Try
+        Return ds.Tables("List")
     End Function
 
     ''' <summary>
@@ -184,19 +180,7 @@ Public Class FrmShowControlRec
                 strSQL = strSQL & " from lib_bibfilter"
                 strSQL = strSQL & " where bibid = :rec_id"
 
-                Dim DS_Control_Data As New DataSet
-                Try
-                    If Conn.State = ConnectionState.Closed Then Conn.Open()
-                    Cmd = New OracleCommand(strSQL, Conn)
-                    Cmd.Parameters.Add("rec_id", rec_id)
-                    Da = New OracleDataAdapter(Cmd)
-                    Da.Fill(DS_Control_Data, "ListBib")
-                Finally
-                    Conn.Close()
-                    If Da IsNot Nothing Then Da.Dispose()
-                    If Cmd IsNot Nothing Then Cmd.Dispose()
-                End Try
-                dt = DS_Control_Data.Tables("ListBib")
+                dt = FillByRecId(strSQL, rec_id)
                 ' Header rows appear in the order they are added. Only the first matching row is
                 ' used.
                 If dt.Rows.Count > 0 Then
@@ -208,19 +192,7 @@ Public Class FrmShowControlRec
                 strSQL = strSQL & " from lib_srljfilter"
                 strSQL = strSQL & " where jmarcid = :rec_id"
 
-                Dim DS_Control_Data As New DataSet
-                Try
-                    If Conn.State = ConnectionState.Closed Then Conn.Open()
-                    Cmd = New OracleCommand(strSQL, Conn)
-                    Cmd.Parameters.Add("rec_id", rec_id)
-                    Da = New OracleDataAdapter(Cmd)
-                    Da.Fill(DS_Control_Data, "ListBib")
-                Finally
-                    Conn.Close()
-                    If Da IsNot Nothing Then Da.Dispose()
-                    If Cmd IsNot Nothing Then Cmd.Dispose()
-                End Try
-                dt = DS_Control_Data.Tables("ListBib")
+                dt = FillByRecId(strSQL, rec_id)
                 If dt.Rows.Count > 0 Then
                     DT_Header.Rows.Add("ชื่อวารสาร", "Journal title", dt.Rows(0).Item("source").ToString)
                     DT_Header.Rows.Add("ชื่อบทความ", "Article", dt.Rows(0).Item("title").ToString)

@@ -318,12 +318,13 @@ Partial Public Class FrmWorksheet
             strSQL = FCGSQL.SQLGetDefinedHeading(AuthoritySeeID)
             Dim dbExec As DbExecute = New DbExecute
             Dim dtx As DataTable = dbExec.GetRows(strSQL)
-            Dim HeadingData As String = ""
-            If dtx IsNot Nothing AndAlso dtx.Rows.Count > 0 Then HeadingData = FCCV.ConvertToAuthHeading(dtx.Rows(0).Item("AUTHVIEWCATALOG").ToString, dtx.Rows(0).Item("TYPEID").ToString, dtx.Rows(0).Item("AUTHTAG").ToString)
             ' This branch keeps whatever AuthorityHeading already holds, and the label font is not
             ' changed here.
             lblHeading.Text = AuthorityHeading
-            If dtx IsNot Nothing AndAlso dtx.Rows.Count > 0 Then dgvHeadingView.Rows.Add("", "USE", HeadingData, dtx.Rows(0).Item("AUTHVIEWCATALOG").ToString)
+            If dtx IsNot Nothing AndAlso dtx.Rows.Count > 0 Then
+                Dim HeadingData As String = FCCV.ConvertToAuthHeading(dtx.Rows(0).Item("AUTHVIEWCATALOG").ToString, dtx.Rows(0).Item("TYPEID").ToString, dtx.Rows(0).Item("AUTHTAG").ToString)
+                dgvHeadingView.Rows.Add("", "USE", HeadingData, dtx.Rows(0).Item("AUTHVIEWCATALOG").ToString)
+            End If
         Else
             '------------------------------------------------------------
             For Each wRow As DataGridViewRow In dgvWorkSheet.Rows
