@@ -230,8 +230,8 @@ Public Class FrmManageCate
                 ' The insert supplies no CATEID, so the new id is read back here. Both the picture
                 ' file name and the update below depend on it.
                 strSQL = "select max(cateid) from lib_authcategory"
-                strSQL &= " where CATENAMETHAI = '" & Trim(txtCateNameThai.Text.Replace("'", "''").ToString) & "'"
-                CateID = oExecute.GetResult(strSQL)
+                strSQL &= " where CATENAMETHAI = :name"
+                CateID = oExecute.GetResult(strSQL, New SQLParam(":name", Trim(txtCateNameThai.Text)))
                 '-----------------------------
 
                 '--------------- Image upload?
