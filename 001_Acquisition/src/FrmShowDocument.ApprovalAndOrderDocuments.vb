@@ -38,7 +38,7 @@ Partial Public Class FrmShowDocument
             _DocName = docTable.Rows(i)("docname").ToString
             ' "[qty]" is filled in first, then "<br>" becomes a real line break and "<tab>" eight
             ' tab characters. Any backslash stored in the body is kept as it is.
-            dr("body") = Replace(Replace(Replace(docTable.Rows(i)("body").ToString, "[qty]", docTable.Rows(i)("qty").ToString), "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+            dr("body") = BodyText(Replace(docTable.Rows(i)("body").ToString, "[qty]", docTable.Rows(i)("qty").ToString))
             dr("footer") = Regex.Unescape(Replace(docTable.Rows(i)("footer").ToString, "<br>", "\r\n"))
             dr("patron") = Regex.Unescape(Replace(Replace(docTable.Rows(i)("patron").ToString, "[OFFICER]", objClass.GetUserNameByOfficerid(Member.Users.UserID)), "<br>", "\r\n"))
             dr("itemtitle") = docTable.Rows(i)("itemtitle").ToString
@@ -132,7 +132,7 @@ Partial Public Class FrmShowDocument
             dr("SUBJECT") = Regex.Unescape(Replace(subject & docTable.Rows(i)("SUBJECT").ToString, "<br>", "\r\n"))
             dr("DOCNAME") = Regex.Unescape(Replace(docTable.Rows(i)("DOCNAME").ToString, "<br>", "\r\n"))
             dr("FOOTER") = Regex.Unescape(Replace(docTable.Rows(i)("FOOTER").ToString, "<br>", "\r\n"))
-            dr("body") = Replace(Replace(docTable.Rows(i)("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+            dr("body") = BodyText(docTable.Rows(i)("body").ToString)
             ' Here the line breaks are converted before "[OFFICER]" is replaced with the current
             ' user's name. The approval letter does these two steps in the opposite order.
             dr("PATRON") = Regex.Unescape(Replace(Replace(docTable.Rows(i)("PATRON").ToString, "<br>", "\r\n"), "[OFFICER]", objClass.GetUserNameByOfficerid(Member.Users.UserID)))
@@ -272,7 +272,7 @@ Partial Public Class FrmShowDocument
             dr("VDNAME") = docTable.Rows(i)("VDNAME").ToString
             dr("VDCONTECTPERSON") = Regex.Unescape(Replace(docto & docTable.Rows(i)("VDCONTECTPERSON").ToString, "<br>", "\r\n"))
             dr("itemTitle") = docTable.Rows(i)("itemTitle").ToString
-            dr("QTBODY") = Replace(Replace(Replace(docTable.Rows(i)("BODY").ToString, "[DUEDATE]", docTable.Rows(i)("duedate").ToString), "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+            dr("QTBODY") = BodyText(Replace(docTable.Rows(i)("BODY").ToString, "[DUEDATE]", docTable.Rows(i)("duedate").ToString))
             dr("isbn") = docTable.Rows(i)("isbn").ToString
             dr("serverdate") = docTable.Rows(i)("serverdate").ToString
             dr("vdmail") = docTable.Rows(i)("vdmail").ToString

@@ -38,7 +38,7 @@ Partial Public Class FrmShowDocument
             dtrow.Item("FOOTER") = Regex.Unescape(Replace(tableDetail.Rows(i).Item("FOOTER").ToString, "<br>", "\r\n"))
             ' "<br>" becomes a real line break and "<tab>" eight tab characters. For example,
             ' "A<tab>B" becomes "A", eight tab characters, then "B".
-            dtrow.Item("body") = Replace(Replace(tableDetail.Rows(i).Item("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+            dtrow.Item("body") = BodyText(tableDetail.Rows(i).Item("body").ToString)
             ' "[OFFICER]" is replaced with the current user's name before unescaping. "[LOCATION]"
             ' on the next line is replaced with the configured location name in the same way.
             dtrow.Item("PATRON") = Regex.Unescape(Replace(Replace(tableDetail.Rows(i).Item("PATRON").ToString, "<br>", "\r\n"), "[OFFICER]", objClass.GetUserNameByOfficerid(Member.Users.UserID)))
@@ -169,7 +169,7 @@ Partial Public Class FrmShowDocument
             dtrow.Item("itemTitle") = tableDetail.Rows(i).Item("itemTitle").ToString
             ' "[DUEDATE]" is filled with the raw QTENDDATE text before the line break and tab
             ' expansion.
-            dtrow.Item("QTBODY") = Replace(Replace(Replace(tableDetail.Rows(i).Item("QTBODY").ToString, "[DUEDATE]", tableDetail.Rows(i).Item("QTENDDATE").ToString), "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+            dtrow.Item("QTBODY") = BodyText(Replace(tableDetail.Rows(i).Item("QTBODY").ToString, "[DUEDATE]", tableDetail.Rows(i).Item("QTENDDATE").ToString))
             dtrow.Item("isbn") = tableDetail.Rows(i).Item("isbn").ToString
             dtrow.Item("serverdate") = tableDetail.Rows(i).Item("serverdate").ToString
             dtrow.Item("qty") = tableDetail.Rows(i).Item("qty").ToString
@@ -292,7 +292,7 @@ Partial Public Class FrmShowDocument
             dtrow.Item("cmpfooter") = Regex.Unescape(Replace(tableDetail.Rows(i).Item("cmpfooter").ToString, "<br>", "\r\n"))
             ' "[LIST]" is inserted before the "<br>"/"<tab>" expansion. ArabicToThai is then
             ' applied to the whole expanded body, including the list.
-            dtrow.Item("cmpbody") = objClass.ArabicToThai(Replace(Replace(Replace(tableDetail.Rows(i).Item("cmpbody").ToString, "[LIST]", _list), "<br>", vbCrLf), "<tab>", StrDup(8, vbTab)))
+            dtrow.Item("cmpbody") = objClass.ArabicToThai(BodyText(Replace(tableDetail.Rows(i).Item("cmpbody").ToString, "[LIST]", _list)))
             dtrow.Item("cmppatron") = Regex.Unescape(Replace(tableDetail.Rows(i).Item("cmppatron").ToString, "<br>", "\r\n"))
             dtrow.Item("cmpposition") = Regex.Unescape(Replace(tableDetail.Rows(i).Item("cmpposition").ToString, "<br>", "\r\n"))
             dtrow.Item("title") = tableDetail.Rows(i).Item("itemTitle").ToString

@@ -35,7 +35,7 @@ Partial Public Class FrmShowDocument
             dr("sumqty") = CRTDT.Rows(i).Item("sumqty").ToString
             ' Each "<br>" becomes CR LF and each "<tab>" eight tab characters. Any backslash
             ' stored in the text is kept as it is.
-            dr("body") = Replace(Replace(CRTDT.Rows(i).Item("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+            dr("body") = BodyText(CRTDT.Rows(i).Item("body").ToString)
             dr("docname") = System.Text.RegularExpressions.Regex.Unescape(Replace(CRTDT.Rows(i).Item("docname").ToString, "<br>", "\r\n"))
             dr("response") = System.Text.RegularExpressions.Regex.Unescape(Replace(CRTDT.Rows(i).Item("response").ToString, "<br>", "\r\n"))
             ' When the source text is empty, this optional column is not assigned and stays DBNull
@@ -103,7 +103,7 @@ Partial Public Class FrmShowDocument
             dr("brcid") = no + clearbrcDT.Rows(i).Item("brcid").ToString
             dr("brcno") = clearbrcDT.Rows(i).Item("brcno").ToString
             dr("sumqty") = clearbrcDT.Rows(i).Item("sumqty").ToString
-            dr("body") = Replace(Replace(clearbrcDT.Rows(i).Item("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+            dr("body") = BodyText(clearbrcDT.Rows(i).Item("body").ToString)
             dr("docname") = "ใบเคลียร์การขอยืมเงินสด"
             dr("response") = System.Text.RegularExpressions.Regex.Unescape(Replace(clearbrcDT.Rows(i).Item("response").ToString, "<br>", "\r\n"))
             If clearbrcDT.Rows(i).Item("responseposition").ToString <> "" Then dr("responseposition") = System.Text.RegularExpressions.Regex.Unescape(Replace(clearbrcDT.Rows(i).Item("responseposition").ToString, "<br>", "\r\n"))
@@ -170,7 +170,7 @@ Partial Public Class FrmShowDocument
             ' The nine leading spaces indent the first footer line. Later lines produced by "<br>"
             ' are not indented.
             dr("FOOTER") = System.Text.RegularExpressions.Regex.Unescape(Replace("         " + claimDT.Rows(i).Item("FOOTER").ToString, "<br>", "\r\n"))
-            dr("body") = Replace(Replace(claimDT.Rows(i).Item("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+            dr("body") = BodyText(claimDT.Rows(i).Item("body").ToString)
             dr("PATRON") = System.Text.RegularExpressions.Regex.Unescape(Replace(claimDT.Rows(i).Item("PATRON").ToString, "<br>", "\r\n"))
             ' "[LOCATION]" is replaced with the current location's name before unescaping, so a
             ' backslash in that name is read as an escape.

@@ -38,7 +38,7 @@ Partial Public Class FrmShowDocument
             _DocName = dtDoc.Rows(n)("docname").ToString
             ' The "<br>" text is turned into a real CR LF, and "<tab>" into eight tab characters.
             ' Any backslash stored in the body is kept as it is.
-            dr("body") = Replace(Replace(dtDoc.Rows(n)("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+            dr("body") = BodyText(dtDoc.Rows(n)("body").ToString)
             dr("footer") = Regex.Unescape(Replace(dtDoc.Rows(n)("footer").ToString, "<br>", "\r\n"))
             dr("patron") = Regex.Unescape(Replace(dtDoc.Rows(n)("patron").ToString, "<br>", "\r\n"))
             ' [LOCATION] is substituted before Regex.Unescape, so backslashes in the location name
@@ -138,7 +138,7 @@ Partial Public Class FrmShowDocument
             dr("subject") = Regex.Unescape(Replace(subject + dtDoc.Rows(n)("subject").ToString, "<br>", "\r\n"))
             dr("docname") = Regex.Unescape(Replace(dtDoc.Rows(n)("docname").ToString, "<br>", "\r\n"))
             _DocName = dtDoc.Rows(n)("docname").ToString
-            dr("body") = Replace(Replace(dtDoc.Rows(n)("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+            dr("body") = BodyText(dtDoc.Rows(n)("body").ToString)
             dr("footer") = Regex.Unescape(Replace(dtDoc.Rows(n)("footer").ToString, "<br>", "\r\n"))
             dr("patron") = Regex.Unescape(Replace(dtDoc.Rows(n)("patron").ToString, "<br>", "\r\n"))
             dr("position") = Regex.Unescape(Replace(Replace(dtDoc.Rows(n)("position").ToString, "<br>", "\r\n"), "[LOCATION]", objClass.GetLocationName(LibConfig.LocationID)))
@@ -218,7 +218,7 @@ Partial Public Class FrmShowDocument
             dr("subject") = Regex.Unescape(Replace(subject + dtDoc.Rows(n)("subject").ToString, "<br>", "\r\n"))
             dr("docname") = Regex.Unescape(Replace(dtDoc.Rows(n)("docname").ToString, "<br>", "\r\n"))
             _DocName = dtDoc.Rows(n)("docname").ToString
-            dr("body") = Replace(Replace(dtDoc.Rows(n)("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+            dr("body") = BodyText(dtDoc.Rows(n)("body").ToString)
             dr("footer") = Regex.Unescape(Replace(dtDoc.Rows(n)("footer").ToString, "<br>", "\r\n"))
             dr("patron") = Regex.Unescape(Replace(dtDoc.Rows(n)("patron").ToString, "<br>", "\r\n"))
             dr("position") = Regex.Unescape(Replace(Replace(dtDoc.Rows(n)("position").ToString, "<br>", "\r\n"), "[LOCATION]", objClass.GetLocationName(LibConfig.LocationID)))
@@ -266,7 +266,7 @@ Partial Public Class FrmShowDocument
             dr("subject") = Regex.Unescape(Replace(subject + dtDoc.Rows(n)("subject").ToString, "<br>", "\r\n"))
             dr("docname") = Regex.Unescape(Replace(dtDoc.Rows(n)("docname").ToString, "<br>", "\r\n"))
             _DocName = dtDoc.Rows(n)("docname").ToString
-            dr("body") = Replace(Replace(dtDoc.Rows(n)("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+            dr("body") = BodyText(dtDoc.Rows(n)("body").ToString)
             dr("footer") = Regex.Unescape(Replace(dtDoc.Rows(n)("footer").ToString, "<br>", "\r\n"))
             dr("patron") = Regex.Unescape(Replace(dtDoc.Rows(n)("patron").ToString, "<br>", "\r\n"))
             dr("position") = Regex.Unescape(Replace(Replace(dtDoc.Rows(n)("position").ToString, "<br>", "\r\n"), "[LOCATION]", objClass.GetLocationName(LibConfig.LocationID)))

@@ -89,7 +89,7 @@ Partial Public Class FrmShowDocument
             ' Each "<br>" becomes CR LF and each "<tab>" eight tab characters. Example:
             ' "A<br>B<tab>C" becomes "A", CR LF, "B", eight tabs, "C". Any backslash already stored
             ' in body is kept as it is.
-            drow("body") = Replace(Replace(DocymentDT.Rows(i)("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+            drow("body") = BodyText(DocymentDT.Rows(i)("body").ToString)
             drow("footer") = Regex.Unescape(Replace(DocymentDT.Rows(i)("footer").ToString, "<br>", "\r\n"))
             drow("patron") = Regex.Unescape(Replace(DocymentDT.Rows(i)("patron").ToString, "<br>", "\r\n"))
             ' "[LOCATION]" is replaced after the <br> pass and before Unescape, so backslashes in
@@ -188,7 +188,7 @@ Partial Public Class FrmShowDocument
             _ServerDate = DocymentDT.Rows(i)("serverdate").ToString
             drow("subject") = Regex.Unescape(Replace(subject & DocymentDT.Rows(i)("subject").ToString, "<br>", "\r\n"))
             drow("docname") = Regex.Unescape(Replace(DocymentDT.Rows(i)("docname").ToString, "<br>", "\r\n"))
-            drow("body") = Replace(Replace(DocymentDT.Rows(i)("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+            drow("body") = BodyText(DocymentDT.Rows(i)("body").ToString)
             drow("patron") = Regex.Unescape(Replace(DocymentDT.Rows(i)("patron").ToString, "<br>", "\r\n"))
             drow("edbtitle") = DocymentDT.Rows(i)("edbtitle").ToString
             drow("edbdescription") = DocymentDT.Rows(i)("edbdescription").ToString
@@ -242,7 +242,7 @@ Partial Public Class FrmShowDocument
             _ServerDate = DocymentDT.Rows(i)("serverdate").ToString
             drow("subject") = Regex.Unescape(Replace(subject & DocymentDT.Rows(i)("subject").ToString, "<br>", "\r\n"))
             drow("docname") = Regex.Unescape(Replace(DocymentDT.Rows(i)("docname").ToString, "<br>", "\r\n"))
-            drow("body") = Replace(Replace(DocymentDT.Rows(i)("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+            drow("body") = BodyText(DocymentDT.Rows(i)("body").ToString)
             drow("patron") = Regex.Unescape(Replace(DocymentDT.Rows(i)("patron").ToString, "<br>", "\r\n"))
             drow("edbtitle") = DocymentDT.Rows(i)("edbtitle").ToString
             drow("edbdescription") = DocymentDT.Rows(i)("edbdescription").ToString
@@ -295,7 +295,7 @@ Partial Public Class FrmShowDocument
             drow("excno") = no & DocymentDT.Rows(i)("EDBEXCNO").ToString
             drow("subject") = Regex.Unescape(Replace(subject & DocymentDT.Rows(i)("subject").ToString, "<br>", "\r\n"))
             drow("docname") = Regex.Unescape(Replace(DocymentDT.Rows(i)("docname").ToString, "<br>", "\r\n"))
-            drow("body") = Replace(Replace(DocymentDT.Rows(i)("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+            drow("body") = BodyText(DocymentDT.Rows(i)("body").ToString)
             drow("patron") = Regex.Unescape(Replace(DocymentDT.Rows(i)("patron").ToString, "<br>", "\r\n"))
             drow("position") = Regex.Unescape(Replace(Replace(DocymentDT.Rows(i)("position").ToString, "<br>", "\r\n"), "[LOCATION]", objClass.GetLocationName(BelsaVik.Library.LibConfig.LocationID)))
             ' The report's "isbn" field carries the database link for this document type.
@@ -351,7 +351,7 @@ Partial Public Class FrmShowDocument
             drow("subject") = Regex.Unescape(Replace(subject & DocymentDT.Rows(i)("subject").ToString, "<br>", "\r\n"))
             drow("docname") = Regex.Unescape(Replace(DocymentDT.Rows(i)("docname").ToString, "<br>", "\r\n"))
             _DocName = DocymentDT.Rows(i)("docname").ToString
-            drow("body") = Replace(Replace(DocymentDT.Rows(i)("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+            drow("body") = BodyText(DocymentDT.Rows(i)("body").ToString)
             drow("footer") = Regex.Unescape(Replace(DocymentDT.Rows(i)("footer").ToString, "<br>", "\r\n"))
             drow("patron") = Regex.Unescape(Replace(DocymentDT.Rows(i)("patron").ToString, "<br>", "\r\n"))
             drow("position") = Regex.Unescape(Replace(Replace(DocymentDT.Rows(i)("position").ToString, "<br>", "\r\n"), "[LOCATION]", objClass.GetLocationName(BelsaVik.Library.LibConfig.LocationID)))

@@ -41,7 +41,7 @@ Partial Public Class FrmShowDocument
             dr.Item("cmpfooter") = docInfo.Rows(i).Item("cmpfooter").ToString
             ' "<br>" becomes CR LF and "<tab>" eight tab characters. Any backslash stored in the
             ' body is kept as it is.
-            dr.Item("cmpbody") = Replace(Replace(docInfo.Rows(i).Item("cmpbody").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+            dr.Item("cmpbody") = BodyText(docInfo.Rows(i).Item("cmpbody").ToString)
 
             dr.Item("cmppatron") = System.Text.RegularExpressions.Regex.Unescape(Replace(docInfo.Rows(i).Item("cmppatron").ToString, "<br>", "\r\n"))
             dr.Item("cmpposition") = System.Text.RegularExpressions.Regex.Unescape(Replace(docInfo.Rows(i).Item("cmpposition").ToString, "<br>", "\r\n"))
@@ -146,7 +146,7 @@ Partial Public Class FrmShowDocument
             dr.Item("thkfooter") = System.Text.RegularExpressions.Regex.Unescape(Replace(docInfo.Rows(i).Item("thkfooter").ToString, "<br>", "\r\n"))
             ' [LIST] is swapped in before the <br> and <tab> steps. ArabicToThai then runs over the
             ' whole finished body.
-            dr.Item("thkbody") = objClass.ArabicToThai(Replace(Replace(Replace(docInfo.Rows(i).Item("thkbody").ToString, "[LIST]", items), "<br>", vbCrLf), "<tab>", StrDup(8, vbTab)))
+            dr.Item("thkbody") = objClass.ArabicToThai(BodyText(Replace(docInfo.Rows(i).Item("thkbody").ToString, "[LIST]", items)))
             dr.Item("thkpatron") = System.Text.RegularExpressions.Regex.Unescape(Replace(docInfo.Rows(i).Item("thkpatron").ToString, "<br>", "\r\n"))
             dr.Item("thkposition") = System.Text.RegularExpressions.Regex.Unescape(Replace(docInfo.Rows(i).Item("thkposition").ToString, "<br>", "\r\n"))
             dr.Item("title") = docInfo.Rows(i).Item("itemTitle").ToString
@@ -215,7 +215,7 @@ Partial Public Class FrmShowDocument
             dr.Item("thksubject") = System.Text.RegularExpressions.Regex.Unescape(Replace(subject + docInfo.Rows(i).Item("thksubject").ToString, "<br>", "\r\n"))
             dr.Item("thkto") = System.Text.RegularExpressions.Regex.Unescape(Replace(docto + docInfo.Rows(i).Item("thkto").ToString, "<br>", "\r\n"))
             dr.Item("thkfooter") = System.Text.RegularExpressions.Regex.Unescape(Replace(docInfo.Rows(i).Item("thkfooter").ToString, "<br>", "\r\n"))
-            dr.Item("thkbody") = Replace(Replace(docInfo.Rows(i).Item("thkbody").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+            dr.Item("thkbody") = BodyText(docInfo.Rows(i).Item("thkbody").ToString)
 
             dr.Item("thkpatron") = System.Text.RegularExpressions.Regex.Unescape(Replace(docInfo.Rows(i).Item("thkpatron").ToString, "<br>", "\r\n"))
             dr.Item("thkposition") = System.Text.RegularExpressions.Regex.Unescape(Replace(docInfo.Rows(i).Item("thkposition").ToString, "<br>", "\r\n"))
@@ -287,7 +287,7 @@ Partial Public Class FrmShowDocument
 
             dr.Item("brcid") = no + docInfo.Rows(i).Item("brcid").ToString
             dr.Item("sumqty") = docInfo.Rows(i).Item("sumqty").ToString
-            dr.Item("body") = Replace(Replace(docInfo.Rows(i).Item("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+            dr.Item("body") = BodyText(docInfo.Rows(i).Item("body").ToString)
             dr.Item("docname") = System.Text.RegularExpressions.Regex.Unescape(Replace(docInfo.Rows(i).Item("docname").ToString, "<br>", "\r\n"))
             dr.Item("response") = System.Text.RegularExpressions.Regex.Unescape(Replace(docInfo.Rows(i).Item("response").ToString, "<br>", "\r\n"))
             ' When the source is empty the column is left unset, so it keeps its default value
@@ -358,7 +358,7 @@ Partial Public Class FrmShowDocument
             dr.Item("invdate") = docInfo.Rows(i).Item("invdate").ToString
             dr.Item("crtid") = no + docInfo.Rows(i).Item("crtid").ToString
             dr.Item("sumqty") = docInfo.Rows(i).Item("sumqty").ToString
-            dr.Item("body") = Replace(Replace(docInfo.Rows(i).Item("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+            dr.Item("body") = BodyText(docInfo.Rows(i).Item("body").ToString)
             dr.Item("docname") = System.Text.RegularExpressions.Regex.Unescape(Replace(docInfo.Rows(i).Item("docname").ToString, "<br>", "\r\n"))
             dr.Item("response") = System.Text.RegularExpressions.Regex.Unescape(Replace(docInfo.Rows(i).Item("response").ToString, "<br>", "\r\n"))
             If docInfo.Rows(i).Item("responseposition").ToString <> "" Then

@@ -34,7 +34,7 @@ Partial Public Class FrmShowDocument
 
             ' "<br>" becomes a real line break and "<tab>" eight tab characters. Any backslash
             ' stored in the body is kept as it is.
-            row("body") = Replace(Replace(dt.Rows(i)("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+            row("body") = BodyText(dt.Rows(i)("body").ToString)
             ' The docto prefix is joined before the replacement, so a "<br>" inside the prefix
             ' also becomes a line break.
             row("docto") = Regex.Unescape(Replace(docto & dt.Rows(i)("VDCONTECTPERSON").ToString, "<br>", "\r\n"))
@@ -132,7 +132,7 @@ Partial Public Class FrmShowDocument
             _DocName = dt.Rows(i)("docname").ToString
             _ServerDate = dt.Rows(i)("serverdate").ToString
 
-            row("body") = Replace(Replace(dt.Rows(i)("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+            row("body") = BodyText(dt.Rows(i)("body").ToString)
             row("docto") = Regex.Unescape(Replace(docto & dt.Rows(i)("VDCONTECTPERSON").ToString, "<br>", "\r\n"))
             row("docname") = Regex.Unescape(Replace(dt.Rows(i)("docname").ToString, "<br>", "\r\n"))
             row("subject") = Regex.Unescape(Replace(subject & dt.Rows(i)("subject").ToString, "<br>", "\r\n"))
@@ -230,7 +230,7 @@ Partial Public Class FrmShowDocument
             _DocName = dt.Rows(i)("docname").ToString
             _ServerDate = dt.Rows(i)("serverdate").ToString
 
-            row("body") = Replace(Replace(dt.Rows(i)("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+            row("body") = BodyText(dt.Rows(i)("body").ToString)
             row("docto") = Regex.Unescape(Replace(docto & dt.Rows(i)("VDCONTECTPERSON").ToString, "<br>", "\r\n"))
             row("docname") = Regex.Unescape(Replace(dt.Rows(i)("docname").ToString, "<br>", "\r\n"))
             row("subject") = Regex.Unescape(Replace(subject & dt.Rows(i)("subject").ToString, "<br>", "\r\n"))
@@ -314,7 +314,7 @@ Partial Public Class FrmShowDocument
             _DocName = dt.Rows(i)("docname").ToString
             _ServerDate = dt.Rows(i)("serverdate").ToString
 
-            row("body") = Replace(Replace(dt.Rows(i)("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+            row("body") = BodyText(dt.Rows(i)("body").ToString)
             row("docto") = Regex.Unescape(Replace(docto & dt.Rows(i)("VDCONTECTPERSON").ToString, "<br>", "\r\n"))
             row("docname") = Regex.Unescape(Replace(dt.Rows(i)("docname").ToString, "<br>", "\r\n"))
             row("subject") = Regex.Unescape(Replace(subject & dt.Rows(i)("subject").ToString, "<br>", "\r\n"))

@@ -192,7 +192,7 @@ Partial Public Class FrmShowDocument
             dr("docname") = System.Text.RegularExpressions.Regex.Unescape(Replace(tmpdocDT.Rows(i).Item("docname").ToString, "<br>", "\r\n"))
             ' "<br>" becomes CR LF and each "<tab>" eight tab characters. A backslash stored in
             ' the body is kept as it is.
-            dr("body") = Replace(Replace(tmpdocDT.Rows(i).Item("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+            dr("body") = BodyText(tmpdocDT.Rows(i).Item("body").ToString)
 
             dr("patron") = System.Text.RegularExpressions.Regex.Unescape(Replace(tmpdocDT.Rows(i).Item("patron").ToString, "<br>", "\r\n"))
             ' "[LOCATION]" is replaced before Unescape runs, so backslashes in the location name
@@ -251,7 +251,7 @@ Partial Public Class FrmShowDocument
             dr("docid") = no & tmpdocDT.Rows(i).Item("docid").ToString
             dr("subject") = System.Text.RegularExpressions.Regex.Unescape(Replace(subject & tmpdocDT.Rows(i).Item("subject").ToString, "<br>", "\r\n"))
             dr("docname") = System.Text.RegularExpressions.Regex.Unescape(Replace(tmpdocDT.Rows(i).Item("docname").ToString, "<br>", "\r\n"))
-            dr("body") = Replace(Replace(tmpdocDT.Rows(i).Item("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+            dr("body") = BodyText(tmpdocDT.Rows(i).Item("body").ToString)
 
             dr("PATRON") = System.Text.RegularExpressions.Regex.Unescape(Replace(Replace(tmpdocDT.Rows(i).Item("PATRON").ToString, "<br>", "\r\n"), "[OFFICER]", objClass.GetUserNameByOfficerid(BelsaVik.Member.Users.UserID)))
             dr("position") = System.Text.RegularExpressions.Regex.Unescape(Replace(Replace(tmpdocDT.Rows(i).Item("position").ToString, "<br>", "\r\n"), "[LOCATION]", objClass.GetLocationName(BelsaVik.Library.LibConfig.LocationID)))
@@ -338,7 +338,7 @@ Partial Public Class FrmShowDocument
             dr("docid") = no & tmpdocDT.Rows(i).Item("docid").ToString
             dr("subject") = System.Text.RegularExpressions.Regex.Unescape(Replace(subject & tmpdocDT.Rows(i).Item("subject").ToString, "<br>", "\r\n"))
             dr("docname") = System.Text.RegularExpressions.Regex.Unescape(Replace(tmpdocDT.Rows(i).Item("docname").ToString, "<br>", "\r\n"))
-            dr("body") = Replace(Replace(tmpdocDT.Rows(i).Item("body").ToString, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+            dr("body") = BodyText(tmpdocDT.Rows(i).Item("body").ToString)
             dr("PATRON") = System.Text.RegularExpressions.Regex.Unescape(Replace(Replace(tmpdocDT.Rows(i).Item("PATRON").ToString, "<br>", "\r\n"), "[OFFICER]", objClass.GetUserNameByOfficerid(BelsaVik.Member.Users.UserID)))
             dr("position") = System.Text.RegularExpressions.Regex.Unescape(Replace(Replace(tmpdocDT.Rows(i).Item("position").ToString, "<br>", "\r\n"), "[LOCATION]", objClass.GetLocationName(BelsaVik.Library.LibConfig.LocationID)))
             dr("tel") = tmpdocDT.Rows(i).Item("tel").ToString

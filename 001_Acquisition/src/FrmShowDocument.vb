@@ -523,4 +523,12 @@ Partial Public Class FrmShowDocument
         End Set
     End Property
 
+    ''' <summary>
+    ''' A stored letter body as shown: each "<br>" becomes CR LF and each "<tab>" eight tab
+    ''' characters; a backslash stored in the body is kept as it is.
+    ''' </summary>
+    Private Shared Function BodyText(ByVal body As String) As String
+        Return Replace(Replace(body, "<br>", vbCrLf), "<tab>", StrDup(8, vbTab))
+    End Function
+
 End Class
