@@ -594,10 +594,14 @@ Public Class FrmCreateComplimentDoc
 #End Region
 
     Private Sub rdbTH_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdbTH.CheckedChanged
+        ' A switch raises both buttons' events; the one turned on loads.
+        If Not rdbTH.Checked Then Exit Sub
         Load_ComplimentTemplate()
     End Sub
 
     Private Sub rdbEN_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdbEN.CheckedChanged
+        ' A switch raises both buttons' events; the one turned on loads.
+        If Not rdbEN.Checked Then Exit Sub
         Load_ComplimentTemplate()
     End Sub
 

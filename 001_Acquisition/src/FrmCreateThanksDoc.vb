@@ -696,11 +696,15 @@ Public Class FrmCreateThanksDoc
 
 
     Private Sub rdbTH_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdbTH.CheckedChanged
+        ' A switch raises both buttons' events; the one turned on loads.
+        If Not rdbTH.Checked Then Exit Sub
         Load_Doc()
         Load_ThanksTemplate()
     End Sub
 
     Private Sub rdbEN_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdbEN.CheckedChanged
+        ' A switch raises both buttons' events; the one turned on loads.
+        If Not rdbEN.Checked Then Exit Sub
         Load_Doc()
         Load_ThanksTemplate()
     End Sub
