@@ -176,55 +176,9 @@ Partial Public Class UcComplimentResource
     End Sub
     Private Sub cmbMatType_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbMatType.SelectedValueChanged
         Try
-            ' Material type 1 hosts a book form, 4 a map form, and 3, 5, 6 and 7 a media form. Any
-            ' other value leaves the panel as it is. If SelectedValue is Nothing, ToString throws
-            ' and the outer Catch swallows it.
-            Select Case cmbMatType.SelectedValue.ToString
-                Case "1"
-                    Try
-                        ' The panel is cleared before Dispose, so the old control leaves the
-                        ' panel before it is disposed and a new one is built on every
-                        ' selection.
-                        pnlDetail.Controls.Clear()
-                        If objBook IsNot Nothing Then
-                            objBook.Dispose()
-                        End If
-                        objBook = New UcCMPBook("view")
-                        ' The panel takes the new control's size before the control is docked to
-                        ' fill it.
-                        pnlDetail.Size = objBook.Size
-                        pnlDetail.Controls.Add(objBook)
-                        objBook.Dock = DockStyle.Fill
-                    Catch ex As Exception
-
-                    End Try
-                Case "4"
-                    Try
-                        pnlDetail.Controls.Clear()
-                        If objMap IsNot Nothing Then
-                            objMap.Dispose()
-                        End If
-                        objMap = New UcCMPMap("view")
-                        pnlDetail.Size = objMap.Size
-                        pnlDetail.Controls.Add(objMap)
-                        objMap.Dock = DockStyle.Fill
-                    Catch ex As Exception
-
-                    End Try
-                Case "3", "5", "6", "7"
-                    Try
-                        pnlDetail.Controls.Clear()
-                        If objMedia IsNot Nothing Then
-                            objMedia.Dispose()
-                        End If
-                        objMedia = New UcCMPMedia("view")
-                        pnlDetail.Size = objMedia.Size
-                        pnlDetail.Controls.Add(objMedia)
-                        objMedia.Dock = DockStyle.Fill
-                    Catch ex As Exception
-
-                    End Try
-            End Select
+            ' The chosen type's detail form replaces the panel's, in view mode. If SelectedValue
+            ' is Nothing, ToString throws and the Catch swallows it.
+            ClearControl(GlobalVar.EditMode.View)
         Catch ex As Exception
 
         End Try
