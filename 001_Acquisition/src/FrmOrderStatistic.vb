@@ -51,30 +51,19 @@ Public Class FrmOrderStatistic
             strSQL &= " order by u.UNITNAMETHAI"
             dt = objDb.GetRows(strSQL)
             Dim dr As DataRow
-            If dt Is Nothing OrElse dt.Rows.Count = 0 Then
-                If dt Is Nothing Then
-                    dt = New DataTable
-                    dt.Columns.Add("upid")
-                    dt.Columns.Add("UNITNAMETHAI")
-                End If
-                dr = dt.NewRow()
-                dr("upid") = "9999"
-                dr("UNITNAMETHAI") = getMessage("[ทั้งหมด]")
-                dt.Rows.Add(dr)
-                cmbSearchBudget.DataSource = dt
-                cmbSearchBudget.DisplayMember = dt.Columns("UNITNAMETHAI").ToString
-                cmbSearchBudget.ValueMember = dt.Columns("upid").ToString
-                SelectValue(cmbSearchBudget, "9999")
-            Else
-                dr = dt.NewRow()
-                dr("upid") = "9999"
-                dr("UNITNAMETHAI") = getMessage("[ทั้งหมด]")
-                dt.Rows.Add(dr)
-                cmbSearchBudget.DataSource = dt
-                cmbSearchBudget.DisplayMember = dt.Columns("UNITNAMETHAI").ToString
-                cmbSearchBudget.ValueMember = dt.Columns("upid").ToString
-                SelectValue(cmbSearchBudget, "9999")
+            If dt Is Nothing Then
+                dt = New DataTable
+                dt.Columns.Add("upid")
+                dt.Columns.Add("UNITNAMETHAI")
             End If
+            dr = dt.NewRow()
+            dr("upid") = "9999"
+            dr("UNITNAMETHAI") = getMessage("[ทั้งหมด]")
+            dt.Rows.Add(dr)
+            cmbSearchBudget.DataSource = dt
+            cmbSearchBudget.DisplayMember = dt.Columns("UNITNAMETHAI").ToString
+            cmbSearchBudget.ValueMember = dt.Columns("upid").ToString
+            SelectValue(cmbSearchBudget, "9999")
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 1, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
@@ -91,27 +80,17 @@ Public Class FrmOrderStatistic
             strSQL = "select year from lib_acqbudget order by year desc"
             dt = objDb.GetRows(strSQL)
             Dim dr As DataRow
-            If dt Is Nothing OrElse dt.Rows.Count = 0 Then
-                If dt Is Nothing Then
-                    dt = New DataTable
-                    dt.Columns.Add("year")
-                End If
-                dr = dt.NewRow()
-                dr("year") = getMessage("[ทั้งหมด]")
-                dt.Rows.Add(dr)
-                cmbBudgetYear.DataSource = dt
-                cmbBudgetYear.DisplayMember = dt.Columns("year").ToString
-                cmbBudgetYear.ValueMember = dt.Columns("year").ToString
-                SelectValue(cmbBudgetYear, getMessage("[ทั้งหมด]"))
-            Else
-                dr = dt.NewRow()
-                dr("year") = getMessage("[ทั้งหมด]")
-                dt.Rows.Add(dr)
-                cmbBudgetYear.DataSource = dt
-                cmbBudgetYear.DisplayMember = dt.Columns("year").ToString
-                cmbBudgetYear.ValueMember = dt.Columns("year").ToString
-                SelectValue(cmbBudgetYear, getMessage("[ทั้งหมด]"))
+            If dt Is Nothing Then
+                dt = New DataTable
+                dt.Columns.Add("year")
             End If
+            dr = dt.NewRow()
+            dr("year") = getMessage("[ทั้งหมด]")
+            dt.Rows.Add(dr)
+            cmbBudgetYear.DataSource = dt
+            cmbBudgetYear.DisplayMember = dt.Columns("year").ToString
+            cmbBudgetYear.ValueMember = dt.Columns("year").ToString
+            SelectValue(cmbBudgetYear, getMessage("[ทั้งหมด]"))
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 2, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try

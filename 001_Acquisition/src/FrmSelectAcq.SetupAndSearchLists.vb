@@ -213,34 +213,22 @@ Partial Public Class FrmSelectAcq
             strSQL = objPolicy.QuerySuggestCycle
             DT = db.GetRows(strSQL)
             Dim all As DataRow
-            ' Both branches add the "9999" row and bind the combo, so an empty cycle result still
+            ' The "9999" row is added and the combo bound either way, so an empty cycle result still
             ' leaves one selectable entry.
-            If DT Is Nothing OrElse DT.Rows.Count = 0 Then
-                If DT Is Nothing Then
-                    DT = New DataTable
-                    DT.Columns.Add("CYCID")
-                    DT.Columns.Add("CYCDESC")
-                End If
-                all = DT.NewRow
-                all("CYCID") = "9999"
-                all("CYCDESC") = getMessage("[ทั้งหมด]")
-                DT.Rows.Add(all)
-
-                cmbCycle.DataSource = DT
-                cmbCycle.DisplayMember = DT.Columns("CYCDESC").ToString
-                cmbCycle.ValueMember = DT.Columns("CYCID").ToString
-                SelectValue(cmbCycle, "9999")
-            Else
-                all = DT.NewRow
-                all("CYCID") = "9999"
-                all("CYCDESC") = getMessage("[ทั้งหมด]")
-                DT.Rows.Add(all)
-
-                cmbCycle.DataSource = DT
-                cmbCycle.DisplayMember = DT.Columns("CYCDESC").ToString
-                cmbCycle.ValueMember = DT.Columns("CYCID").ToString
-                SelectValue(cmbCycle, "9999")
+            If DT Is Nothing Then
+                DT = New DataTable
+                DT.Columns.Add("CYCID")
+                DT.Columns.Add("CYCDESC")
             End If
+            all = DT.NewRow
+            all("CYCID") = "9999"
+            all("CYCDESC") = getMessage("[ทั้งหมด]")
+            DT.Rows.Add(all)
+
+            cmbCycle.DataSource = DT
+            cmbCycle.DisplayMember = DT.Columns("CYCDESC").ToString
+            cmbCycle.ValueMember = DT.Columns("CYCID").ToString
+            SelectValue(cmbCycle, "9999")
         Catch ex As Exception
             ' Error codes have the form "06.<formID>.<n>.1", and each loader uses its own n: cycle
             ' 1, patron 2, budget 3, location 4, material type 5, priority 6.
@@ -276,32 +264,20 @@ Partial Public Class FrmSelectAcq
             Dim DT As New DataTable
             DT = objPolicy.QueryBudgetSearch("2", "")
             Dim all As DataRow
-            If DT Is Nothing OrElse DT.Rows.Count = 0 Then
-                If DT Is Nothing Then
-                    DT = New DataTable
-                    DT.Columns.Add("UPID")
-                    DT.Columns.Add("UNITNAME")
-                End If
-                all = DT.NewRow
-                all("UPID") = "9999"
-                all("UNITNAME") = getMessage("[ทั้งหมด]")
-                DT.Rows.Add(all)
-
-                cmbSearchBudget.DataSource = DT
-                cmbSearchBudget.DisplayMember = DT.Columns("UNITNAME").ToString
-                cmbSearchBudget.ValueMember = DT.Columns("UPID").ToString
-                SelectValue(cmbSearchBudget, "9999")
-            Else
-                all = DT.NewRow
-                all("UPID") = "9999"
-                all("UNITNAME") = getMessage("[ทั้งหมด]")
-                DT.Rows.Add(all)
-
-                cmbSearchBudget.DataSource = DT
-                cmbSearchBudget.DisplayMember = DT.Columns("UNITNAME").ToString
-                cmbSearchBudget.ValueMember = DT.Columns("UPID").ToString
-                SelectValue(cmbSearchBudget, "9999")
+            If DT Is Nothing Then
+                DT = New DataTable
+                DT.Columns.Add("UPID")
+                DT.Columns.Add("UNITNAME")
             End If
+            all = DT.NewRow
+            all("UPID") = "9999"
+            all("UNITNAME") = getMessage("[ทั้งหมด]")
+            DT.Rows.Add(all)
+
+            cmbSearchBudget.DataSource = DT
+            cmbSearchBudget.DisplayMember = DT.Columns("UNITNAME").ToString
+            cmbSearchBudget.ValueMember = DT.Columns("UPID").ToString
+            SelectValue(cmbSearchBudget, "9999")
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formID, 3, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try

@@ -185,32 +185,21 @@ Partial Public Class FrmSuggestion
                 strSQL += " order by USERSUGGEST"
             End If
             dataTable = dbExec.GetRows(strSQL)
-            ' Both branches add the same "9999" row. With no patrons found, the combo holds only
+            ' The "9999" row is always added. With no patrons found, the combo holds only
             ' the "all" entry.
-            If dataTable Is Nothing OrElse dataTable.Rows.Count = 0 Then
-                If dataTable Is Nothing Then
-                    dataTable = New DataTable()
-                    dataTable.Columns.Add("SUGGESTUSERID")
-                    dataTable.Columns.Add("USERSUGGEST")
-                End If
-                Dim dr As DataRow = dataTable.NewRow
-                dr("SUGGESTUSERID") = "9999"
-                dr("USERSUGGEST") = MyBase.getMessage("[ทั้งหมด]")
-                dataTable.Rows.Add(dr)
-                cmbPatron.DataSource = dataTable
-                cmbPatron.DisplayMember = dataTable.Columns("USERSUGGEST").ToString()
-                cmbPatron.ValueMember = dataTable.Columns("SUGGESTUSERID").ToString()
-                SelectValue(cmbPatron, "9999")
-            Else
-                Dim dr As DataRow = dataTable.NewRow
-                dr("SUGGESTUSERID") = "9999"
-                dr("USERSUGGEST") = MyBase.getMessage("[ทั้งหมด]")
-                dataTable.Rows.Add(dr)
-                cmbPatron.DataSource = dataTable
-                cmbPatron.DisplayMember = dataTable.Columns("USERSUGGEST").ToString()
-                cmbPatron.ValueMember = dataTable.Columns("SUGGESTUSERID").ToString()
-                SelectValue(cmbPatron, "9999")
+            If dataTable Is Nothing Then
+                dataTable = New DataTable()
+                dataTable.Columns.Add("SUGGESTUSERID")
+                dataTable.Columns.Add("USERSUGGEST")
             End If
+            Dim dr As DataRow = dataTable.NewRow
+            dr("SUGGESTUSERID") = "9999"
+            dr("USERSUGGEST") = MyBase.getMessage("[ทั้งหมด]")
+            dataTable.Rows.Add(dr)
+            cmbPatron.DataSource = dataTable
+            cmbPatron.DisplayMember = dataTable.Columns("USERSUGGEST").ToString()
+            cmbPatron.ValueMember = dataTable.Columns("SUGGESTUSERID").ToString()
+            SelectValue(cmbPatron, "9999")
         Catch ex As Exception
             Dim sMessage As String = String.Format("{0}.{1}.{2}.{3}", "06", formID, 2, 1)
             MessageBox.Show(sMessage & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)

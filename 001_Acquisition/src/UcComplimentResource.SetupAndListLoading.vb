@@ -89,35 +89,22 @@ Partial Public Class UcComplimentResource
             Dim db As New DbExecute
             strSQL = objVendor.QueryDoner("")
             dtDoner = db.GetRows(strSQL)
-            If dtDoner Is Nothing OrElse dtDoner.Rows.Count = 0 Then
-                ' Both branches append the "all" row and select it, so the donor filter starts
-                ' unfiltered whether or not any donors came back.
-                If dtDoner Is Nothing Then
-                    dtDoner = New DataTable
-                    dtDoner.Columns.Add("VDID", GetType(String))
-                    dtDoner.Columns.Add("VDNAME", GetType(String))
-                End If
-                Dim dr As DataRow
-                dr = dtDoner.NewRow
-                dr("VDID") = "9999"
-                dr("VDNAME") = getMessage(Me.GetType, "[ทั้งหมด]")
-                dtDoner.Rows.Add(dr)
-                Me.cmbSearchVendor.DataSource = dtDoner
-                Me.cmbSearchVendor.DisplayMember = dtDoner.Columns("VDNAME").ToString
-                Me.cmbSearchVendor.ValueMember = dtDoner.Columns("VDID").ToString
-                SelectValue(Me.cmbSearchVendor, "9999")
-            Else
-                Dim dr As DataRow
-                dr = dtDoner.NewRow
-                dr("VDID") = "9999"
-                dr("VDNAME") = getMessage(Me.GetType, "[ทั้งหมด]")
-                dtDoner.Rows.Add(dr)
-                Me.cmbSearchVendor.DataSource = dtDoner
-                Me.cmbSearchVendor.DisplayMember = dtDoner.Columns("VDNAME").ToString
-                Me.cmbSearchVendor.ValueMember = dtDoner.Columns("VDID").ToString
-                SelectValue(Me.cmbSearchVendor, "9999")
-
+            ' The "all" row is always appended and selected, so the donor filter starts
+            ' unfiltered whether or not any donors came back.
+            If dtDoner Is Nothing Then
+                dtDoner = New DataTable
+                dtDoner.Columns.Add("VDID", GetType(String))
+                dtDoner.Columns.Add("VDNAME", GetType(String))
             End If
+            Dim dr As DataRow
+            dr = dtDoner.NewRow
+            dr("VDID") = "9999"
+            dr("VDNAME") = getMessage(Me.GetType, "[ทั้งหมด]")
+            dtDoner.Rows.Add(dr)
+            Me.cmbSearchVendor.DataSource = dtDoner
+            Me.cmbSearchVendor.DisplayMember = dtDoner.Columns("VDNAME").ToString
+            Me.cmbSearchVendor.ValueMember = dtDoner.Columns("VDID").ToString
+            SelectValue(Me.cmbSearchVendor, "9999")
         Catch ex As Exception
             MessageBox.Show("06." & formID & ".2.1" & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try

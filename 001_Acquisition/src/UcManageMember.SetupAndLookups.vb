@@ -64,32 +64,21 @@ Partial Public Class UcManageMember
             Dim drNew As DataRow
             ' The budget list is filtered by the same status as the request listing.
             BudgetSearch = objAcqSrl.QueryBudgetSearch(status)
-            If BudgetSearch Is Nothing OrElse BudgetSearch.Rows.Count = 0 Then
-                ' Both branches bind the same way. The "all" row is added after the data rows, so it
-                ' sits at the bottom of the list and is preselected by its "9999" value.
-                If BudgetSearch Is Nothing Then
-                    BudgetSearch = New DataTable
-                    BudgetSearch.Columns.Add("UPID")
-                    BudgetSearch.Columns.Add("UNITNAME")
-                End If
-                drNew = BudgetSearch.NewRow
-                drNew("UPID") = "9999"
-                drNew("UNITNAME") = BelsaVik.MessageLanguage.getMessage(Me.GetType(), "[ทั้งหมด]")
-                BudgetSearch.Rows.Add(drNew)
-                cmbSearchBudget.DataSource = BudgetSearch
-                cmbSearchBudget.DisplayMember = BudgetSearch.Columns("UNITNAME").ToString
-                cmbSearchBudget.ValueMember = BudgetSearch.Columns("UPID").ToString
-                SelectValue(cmbSearchBudget, "9999")
-            Else
-                drNew = BudgetSearch.NewRow
-                drNew("UPID") = "9999"
-                drNew("UNITNAME") = BelsaVik.MessageLanguage.getMessage(Me.GetType(), "[ทั้งหมด]")
-                BudgetSearch.Rows.Add(drNew)
-                cmbSearchBudget.DataSource = BudgetSearch
-                cmbSearchBudget.DisplayMember = BudgetSearch.Columns("UNITNAME").ToString
-                cmbSearchBudget.ValueMember = BudgetSearch.Columns("UPID").ToString
-                SelectValue(cmbSearchBudget, "9999")
+            ' The "all" row is added after the data rows, so it
+            ' sits at the bottom of the list and is preselected by its "9999" value.
+            If BudgetSearch Is Nothing Then
+                BudgetSearch = New DataTable
+                BudgetSearch.Columns.Add("UPID")
+                BudgetSearch.Columns.Add("UNITNAME")
             End If
+            drNew = BudgetSearch.NewRow
+            drNew("UPID") = "9999"
+            drNew("UNITNAME") = BelsaVik.MessageLanguage.getMessage(Me.GetType(), "[ทั้งหมด]")
+            BudgetSearch.Rows.Add(drNew)
+            cmbSearchBudget.DataSource = BudgetSearch
+            cmbSearchBudget.DisplayMember = BudgetSearch.Columns("UNITNAME").ToString
+            cmbSearchBudget.ValueMember = BudgetSearch.Columns("UPID").ToString
+            SelectValue(cmbSearchBudget, "9999")
         Catch ex As Exception
             ' The third number gives the loader that failed: 1 budget, 2 patron, 3 vendor, 4
             ' frequency, 5 and 6 location, 7 language, 8 material type.

@@ -114,30 +114,19 @@ Partial Public Class UcManageRegister
             ' built.
             strSQL = objPolicy.QuerySuggestCycle
             _dt = ObjDB.GetRows(strSQL)
-            If _dt Is Nothing OrElse _dt.Rows.Count = 0 Then
-                If _dt Is Nothing Then
-                    _dt = New DataTable
-                    _dt.Columns.Add("CYCID")
-                    _dt.Columns.Add("CYCDESC")
-                End If
-                Dim row As DataRow = _dt.NewRow
-                row("CYCID") = "9999"
-                row("CYCDESC") = MessageLanguage.getMessage(Me.GetType, "[ทั้งหมด]")
-                _dt.Rows.Add(row)
-                cmbCycle.DataSource = _dt
-                cmbCycle.DisplayMember = _dt.Columns("CYCDESC").ToString
-                cmbCycle.ValueMember = _dt.Columns("CYCID").ToString
-                SelectValue(cmbCycle, "9999")
-            Else
-                Dim row As DataRow = _dt.NewRow
-                row("CYCID") = "9999"
-                row("CYCDESC") = MessageLanguage.getMessage(Me.GetType, "[ทั้งหมด]")
-                _dt.Rows.Add(row)
-                cmbCycle.DataSource = _dt
-                cmbCycle.DisplayMember = _dt.Columns("CYCDESC").ToString
-                cmbCycle.ValueMember = _dt.Columns("CYCID").ToString
-                SelectValue(cmbCycle, "9999")
+            If _dt Is Nothing Then
+                _dt = New DataTable
+                _dt.Columns.Add("CYCID")
+                _dt.Columns.Add("CYCDESC")
             End If
+            Dim row As DataRow = _dt.NewRow
+            row("CYCID") = "9999"
+            row("CYCDESC") = MessageLanguage.getMessage(Me.GetType, "[ทั้งหมด]")
+            _dt.Rows.Add(row)
+            cmbCycle.DataSource = _dt
+            cmbCycle.DisplayMember = _dt.Columns("CYCDESC").ToString
+            cmbCycle.ValueMember = _dt.Columns("CYCID").ToString
+            SelectValue(cmbCycle, "9999")
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 2, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
@@ -151,30 +140,19 @@ Partial Public Class UcManageRegister
         Try
             Dim dt As New DataTable
             dt = objAcqSrl.QueryBudgetSearch(status)
-            If dt Is Nothing OrElse dt.Rows.Count = 0 Then
-                If dt Is Nothing Then
-                    dt = New DataTable
-                    dt.Columns.Add("UPID")
-                    dt.Columns.Add("UNITNAME")
-                End If
-                Dim dr As DataRow = dt.NewRow
-                dr("UPID") = "9999"
-                dr("UNITNAME") = MessageLanguage.getMessage(Me.GetType, "[ทั้งหมด]")
-                dt.Rows.Add(dr)
-                cmbSearchBudget.DataSource = dt
-                cmbSearchBudget.DisplayMember = dt.Columns("UNITNAME").ToString
-                cmbSearchBudget.ValueMember = dt.Columns("UPID").ToString
-                SelectValue(cmbSearchBudget, "9999")
-            Else
-                Dim dr As DataRow = dt.NewRow
-                dr("UPID") = "9999"
-                dr("UNITNAME") = MessageLanguage.getMessage(Me.GetType, "[ทั้งหมด]")
-                dt.Rows.Add(dr)
-                cmbSearchBudget.DataSource = dt
-                cmbSearchBudget.DisplayMember = dt.Columns("UNITNAME").ToString
-                cmbSearchBudget.ValueMember = dt.Columns("UPID").ToString
-                SelectValue(cmbSearchBudget, "9999")
+            If dt Is Nothing Then
+                dt = New DataTable
+                dt.Columns.Add("UPID")
+                dt.Columns.Add("UNITNAME")
             End If
+            Dim dr As DataRow = dt.NewRow
+            dr("UPID") = "9999"
+            dr("UNITNAME") = MessageLanguage.getMessage(Me.GetType, "[ทั้งหมด]")
+            dt.Rows.Add(dr)
+            cmbSearchBudget.DataSource = dt
+            cmbSearchBudget.DisplayMember = dt.Columns("UNITNAME").ToString
+            cmbSearchBudget.ValueMember = dt.Columns("UPID").ToString
+            SelectValue(cmbSearchBudget, "9999")
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "06", formId, 3, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try

@@ -56,8 +56,8 @@ Partial Public Class UcWaitExtend
     End Sub
 
     ''' <summary>
-    ''' Both branches add the same "all" row with PATRONID "9999" at the end of the table and select
-    ''' it. A query that returns no patrons still leaves the combo with that single choice.
+    ''' The "all" row with PATRONID "9999" is always added at the end of the table and selected.
+    ''' A query that returns no patrons still leaves the combo with that single choice.
     ''' </summary>
     Private Sub Load_PatronSearch()
         Try
@@ -65,32 +65,20 @@ Partial Public Class UcWaitExtend
             ' Patron and budget lists are filtered by the same status as the grid query, so they
             ' offer only values that occur among the listed items.
             dt = objAcqSrl.QueryPatronSearch(status)
-            If dt Is Nothing OrElse dt.Rows.Count = 0 Then
-                If dt Is Nothing Then
-                    dt = New DataTable
-                    dt.Columns.Add("PATRONID", GetType(String))
-                    dt.Columns.Add("USERSUGGEST", GetType(String))
-                End If
-                Dim row As DataRow
-                row = dt.NewRow
-                row("PATRONID") = "9999"
-                row("USERSUGGEST") = MessageLanguage.getMessage(Me.GetType, "[ทั้งหมด]")
-                dt.Rows.Add(row)
-                cmbPatron.DataSource = dt
-                cmbPatron.DisplayMember = dt.Columns("USERSUGGEST").ToString
-                cmbPatron.ValueMember = dt.Columns("PATRONID").ToString
-                SelectValue(cmbPatron, "9999")
-            Else
-                Dim row As DataRow
-                row = dt.NewRow
-                row("PATRONID") = "9999"
-                row("USERSUGGEST") = MessageLanguage.getMessage(Me.GetType, "[ทั้งหมด]")
-                dt.Rows.Add(row)
-                cmbPatron.DataSource = dt
-                cmbPatron.DisplayMember = dt.Columns("USERSUGGEST").ToString
-                cmbPatron.ValueMember = dt.Columns("PATRONID").ToString
-                SelectValue(cmbPatron, "9999")
+            If dt Is Nothing Then
+                dt = New DataTable
+                dt.Columns.Add("PATRONID", GetType(String))
+                dt.Columns.Add("USERSUGGEST", GetType(String))
             End If
+            Dim row As DataRow
+            row = dt.NewRow
+            row("PATRONID") = "9999"
+            row("USERSUGGEST") = MessageLanguage.getMessage(Me.GetType, "[ทั้งหมด]")
+            dt.Rows.Add(row)
+            cmbPatron.DataSource = dt
+            cmbPatron.DisplayMember = dt.Columns("USERSUGGEST").ToString
+            cmbPatron.ValueMember = dt.Columns("PATRONID").ToString
+            SelectValue(cmbPatron, "9999")
         Catch ex As Exception
             ' Error codes follow "06.<formId>.<method>.1". The method number is unique to each
             ' loader or query, 1 to 11 in this class (Load_BudgetSearch shows "06.<formId>.3.1").
@@ -109,30 +97,19 @@ Partial Public Class UcWaitExtend
             Dim db As New Database.DbExecute
             strSQL = objPolicy.QuerySuggestCycle
             dt = db.GetRows(strSQL)
-            If dt Is Nothing OrElse dt.Rows.Count = 0 Then
-                If dt Is Nothing Then
-                    dt = New DataTable
-                    dt.Columns.Add("CYCID", GetType(String))
-                    dt.Columns.Add("CYCDESC", GetType(String))
-                End If
-                row = dt.NewRow
-                row("CYCID") = "9999"
-                row("CYCDESC") = MessageLanguage.getMessage(Me.GetType, "[ทั้งหมด]")
-                dt.Rows.Add(row)
-                cmbCycle.DataSource = dt
-                cmbCycle.DisplayMember = dt.Columns("CYCDESC").ToString
-                cmbCycle.ValueMember = dt.Columns("CYCID").ToString
-                SelectValue(cmbCycle, "9999")
-            Else
-                row = dt.NewRow
-                row("CYCID") = "9999"
-                row("CYCDESC") = MessageLanguage.getMessage(Me.GetType, "[ทั้งหมด]")
-                dt.Rows.Add(row)
-                cmbCycle.DataSource = dt
-                cmbCycle.DisplayMember = dt.Columns("CYCDESC").ToString
-                cmbCycle.ValueMember = dt.Columns("CYCID").ToString
-                SelectValue(cmbCycle, "9999")
+            If dt Is Nothing Then
+                dt = New DataTable
+                dt.Columns.Add("CYCID", GetType(String))
+                dt.Columns.Add("CYCDESC", GetType(String))
             End If
+            row = dt.NewRow
+            row("CYCID") = "9999"
+            row("CYCDESC") = MessageLanguage.getMessage(Me.GetType, "[ทั้งหมด]")
+            dt.Rows.Add(row)
+            cmbCycle.DataSource = dt
+            cmbCycle.DisplayMember = dt.Columns("CYCDESC").ToString
+            cmbCycle.ValueMember = dt.Columns("CYCID").ToString
+            SelectValue(cmbCycle, "9999")
 
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", New Object() {"06", formId, 2, 1}) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -148,32 +125,20 @@ Partial Public Class UcWaitExtend
             Dim dt As New DataTable
             dt = objAcqSrl.QueryBudgetSearch(status)
 
-            If dt Is Nothing OrElse dt.Rows.Count = 0 Then
-                If dt Is Nothing Then
-                    dt = New DataTable
-                    dt.Columns.Add("UPID", GetType(String))
-                    dt.Columns.Add("UNITNAME", GetType(String))
-                End If
-                Dim row As DataRow
-                row = dt.NewRow
-                row("UPID") = "9999"
-                row("UNITNAME") = MessageLanguage.getMessage(Me.GetType, "[ทั้งหมด]")
-                dt.Rows.Add(row)
-                cmbSearchBudget.DataSource = dt
-                cmbSearchBudget.DisplayMember = dt.Columns("UNITNAME").ToString
-                cmbSearchBudget.ValueMember = dt.Columns("UPID").ToString
-                SelectValue(cmbSearchBudget, "9999")
-            Else
-                Dim row As DataRow
-                row = dt.NewRow
-                row("UPID") = "9999"
-                row("UNITNAME") = MessageLanguage.getMessage(Me.GetType, "[ทั้งหมด]")
-                dt.Rows.Add(row)
-                cmbSearchBudget.DataSource = dt
-                cmbSearchBudget.DisplayMember = dt.Columns("UNITNAME").ToString
-                cmbSearchBudget.ValueMember = dt.Columns("UPID").ToString
-                SelectValue(cmbSearchBudget, "9999")
+            If dt Is Nothing Then
+                dt = New DataTable
+                dt.Columns.Add("UPID", GetType(String))
+                dt.Columns.Add("UNITNAME", GetType(String))
             End If
+            Dim row As DataRow
+            row = dt.NewRow
+            row("UPID") = "9999"
+            row("UNITNAME") = MessageLanguage.getMessage(Me.GetType, "[ทั้งหมด]")
+            dt.Rows.Add(row)
+            cmbSearchBudget.DataSource = dt
+            cmbSearchBudget.DisplayMember = dt.Columns("UNITNAME").ToString
+            cmbSearchBudget.ValueMember = dt.Columns("UPID").ToString
+            SelectValue(cmbSearchBudget, "9999")
 
 
         Catch ex As Exception
