@@ -104,6 +104,7 @@ Public NotInheritable Class FrmItemGroup
         Dim conn As OracleConnection = Nothing
 
         If db.OpenConn(conn) Then
+            Try
             strSQL = "select itemid, barcode, b.locationnamethai location, e.locationnamethai currentloc "
             strSQL &= ", collectionname, itemstatusname, title, callno, a.collectionid, a.itemstatusid "
             strSQL &= "from lib_item a left join lib_location b on a.locationid=b.locationid "
@@ -149,14 +150,16 @@ Public NotInheritable Class FrmItemGroup
             Else
                 MessageBox.Show("ไม่พบข้อมูล " & barcode, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End If
-
-            conn.Close()
+            Finally
+                If dr IsNot Nothing Then dr.Close()
+                conn.Close()
+            End Try
         End If
     End Sub
 
     ''' <summary>
-    ''' Rebuilds only the grid, in itemlist order. itemlist itself is left as is, so its Status and
-    ''' Collection still hold the values from when each item was added.
+    ''' Rebuilds only the grid, in itemlist order. itemlist itself is left as is; UpdateItems keeps
+    ''' its Status and Collection current.
     ''' </summary>
     Private Sub ReloadItems(items As List(Of ItemInfo))
         Dim conn As OracleConnection = Nothing
@@ -249,8 +252,7 @@ Public NotInheritable Class FrmItemGroup
                     cmd.ExecuteNonQuery()
 
                     ' A status change is logged only when the status really differs. The old value
-                    ' is item.Status, which is the status read when the item was added to the
-                    ' list.
+                    ' is item.Status, which is the status last known for the item in the list.
                     If itemstatus <> "" AndAlso itemstatus <> item.Status Then
                         strSQL = "insert into lib_itemstatuschange(itemid, officerid, oldstatus, newstatus, clientid) "
                         strSQL &= "values(:itemid, :officerid, :oldvalue, :newvalue, :clientid)"
@@ -261,6 +263,7 @@ Public NotInheritable Class FrmItemGroup
                         cmd.Parameters.Add(":newvalue", itemstatus)
                         cmd.Parameters.Add(":clientid", PublicVar.ClientID)
                         cmd.ExecuteNonQuery()
+                        item.Status = itemstatus
                     End If
 
                     If collection <> "" AndAlso collection <> item.Collection Then
@@ -273,6 +276,7 @@ Public NotInheritable Class FrmItemGroup
                         cmd.Parameters.Add(":newvalue", collection)
                         cmd.Parameters.Add(":clientid", PublicVar.ClientID)
                         cmd.ExecuteNonQuery()
+                        item.Collection = collection
                     End If
 
                     saveItemHistory(item.ItemID, ItemMode.Edit)
@@ -435,12 +439,14 @@ Public NotInheritable Class FrmItemGroup
             ' The match is case-sensitive. An extension such as ".XLSX" reads no barcodes.
             Select Case path.GetExtension(filename)
                 Case ".xls"
+                    Dim doc As CompoundDocument = Nothing
                     Try
-                        Dim doc As CompoundDocument = CompoundDocument.Open(filename)
+                        doc = CompoundDocument.Open(filename)
                         Dim stream As Byte() = doc.GetStreamData("Workbook")
 
                         ' A file without a "Workbook" stream returns with no message.
                         If stream Is Nothing Then
+                            doc.Close()
                             Return
                         End If
 
@@ -454,6 +460,7 @@ Public NotInheritable Class FrmItemGroup
 
                         doc.Close()
                     Catch ex As Exception
+                        If doc IsNot Nothing Then doc.Close()
                         MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         Return
                     End Try
