@@ -24,9 +24,9 @@ Public NotInheritable Class FrmItemList
     Public Function getForm(bibid As String) As Form Implements ItfItemList.getForm
         _bibid = bibid
 
-        ' loadHeader runs before loadItem fills bibid2_0, so on the first load the remote-service
-        ' branch of loadHeader is not taken and the Bib ID is shown blank on a parallel site.
-        loadHeader(bibid) : loadItem(bibid)
+        ' loadItem runs first so bibid2_0 is filled before loadHeader decides whether to read the
+        ' header from the remote service on a parallel site.
+        loadItem(bibid) : loadHeader(bibid)
         'ถ้าเป็นห้องสมุดคู่ขนาน
         If Parameters.getParamBool("isParallelSite") Then
             Panel2.Visible = False
