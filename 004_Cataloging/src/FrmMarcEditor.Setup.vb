@@ -176,6 +176,7 @@ Partial Public Class FrmMarcEditor
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "00", formID, 1, "1") & vbCrLf & [lib].GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If
+        If pid = "" Then Exit Sub
         ' The query joins url and download with '|', and the two parts are split apart here.
         picPath = pid.Split("|"c)(0)
         dwnPath = pid.Split("|"c)(1)
@@ -268,6 +269,7 @@ Partial Public Class FrmMarcEditor
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "00", formID, 6, "1") & vbCrLf & msg, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If
+            Exit Sub
         End If
         For Each r As DataRow In dt.Rows
             Select Case r.Item("action").ToString
