@@ -233,12 +233,10 @@ Partial Public NotInheritable Class FrmMarcEditor
         ' The same bib id is bound once for each branch of the union.
         Dim dtWork As DataTable = db.GetRows(sql, New SQLParam(":LBibID", bibid, Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100),
                                              New SQLParam(":TBibID", bibid, Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100))
-        If dtWork Is Nothing Then
+        If dtWork Is Nothing OrElse dtWork.Rows.Count = 0 Then
             Dim strError = db.GetError
-            If strError <> "" Then
-                Call MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", formID, 20, "1") & vbNewLine & strError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                Exit Sub
-            End If
+            Call MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", formID, 20, "1") & vbNewLine & strError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
         End If
         chkRDA.Checked = False
         _BibID = ""
@@ -378,16 +376,19 @@ Partial Public NotInheritable Class FrmMarcEditor
             Dim txtInput As String
             Dim lst As New List(Of String)
 
-            If Path.GetExtension(filename) = ".xml" Then
+            If Path.GetExtension(filename).ToLower = ".xml" Then
                 Dim tmp = "_tmp_"
                 Dim xslt As New XslCompiledTransform()
 
                 sr = New StreamReader(filename, System.Text.Encoding.UTF8)
                 ' Assumes the first line is the XML declaration. The second line holds the root
                 ' element, which picks the stylesheet.
-                sr.ReadLine() 'xml format
-                txtInput = sr.ReadLine().Trim.ToLower
-                sr.Close()
+                Try
+                    sr.ReadLine() 'xml format
+                    txtInput = If(sr.ReadLine(), "").Trim.ToLower
+                Finally
+                    sr.Close()
+                End Try
 
                 Select Case True
                     Case txtInput.StartsWith("<modscollection")
@@ -408,10 +409,16 @@ Partial Public NotInheritable Class FrmMarcEditor
                         Dim settings As New XmlReaderSettings With {.DtdProcessing = DtdProcessing.Ignore, .XmlResolver = Nothing}
                         Dim reader = XmlReader.Create(filename, settings)
 
-                        Dim wtr As New StreamWriter(tmp)
-                        xslt.Transform(reader, Nothing, wtr)
-                        reader.Close()
-                        wtr.Close()
+                        Try
+                            Dim wtr As New StreamWriter(tmp)
+                            Try
+                                xslt.Transform(reader, Nothing, wtr)
+                            Finally
+                                wtr.Close()
+                            End Try
+                        Finally
+                            reader.Close()
+                        End Try
                     Case Else
                         ' Files already in MARCXML are read as they are.
                         tmp = filename
@@ -421,11 +428,14 @@ Partial Public NotInheritable Class FrmMarcEditor
                 Dim bib As New collectionType
                 Dim reader2 = New XmlSerializer(bib.GetType)
                 Dim xmlRdr = XmlReader.Create(srM, New XmlReaderSettings With {.DtdProcessing = DtdProcessing.Ignore, .XmlResolver = Nothing})
-                bib = CType(reader2.Deserialize(xmlRdr), collectionType)
-                srM.Close()
-                ' Checks the literal "_tmp_" rather than tmp, so a source file read directly is
-                ' never deleted.
-                If IO.File.Exists("_tmp_") Then IO.File.Delete("_tmp_")
+                Try
+                    bib = CType(reader2.Deserialize(xmlRdr), collectionType)
+                Finally
+                    srM.Close()
+                    ' Checks the literal "_tmp_" rather than tmp, so a source file read directly is
+                    ' never deleted.
+                    If IO.File.Exists("_tmp_") Then IO.File.Delete("_tmp_")
+                End Try
                 lst = MARCConverter.XML2MARC(bib)
             Else
                 sr = New StreamReader(filename, System.Text.Encoding.UTF8)
