@@ -9,6 +9,7 @@ Partial Public NotInheritable Class FrmMarcEditor
     Implements BelsaVik.ItfMarcEditor
 
 #Region "Private Variable"
+    Private dcXslBuilt As Boolean = False
 #End Region
 #Region "Private Method"
     ''' <summary>
@@ -95,7 +96,7 @@ Partial Public NotInheritable Class FrmMarcEditor
                                 ' "…\x1F_abc\x1Fa…" gives "abc".
                                 Dim valPos As String = Regex.Match(text, "(?<=\x1F[_])[^\p{C}]+").ToString
                                 If valPos <> "" Then
-                                    text = Regex.Replace(text, "\x1F_" & valPos, "")
+                                    text = Regex.Replace(text, "\x1F_" & Regex.Escape(valPos), "")
                                 End If
 
                                 ' The 0x1F delimiter is shown in the grid as the configured
@@ -147,6 +148,9 @@ Partial Public NotInheritable Class FrmMarcEditor
         ' The comparison is case-sensitive, so only a lowercase ".xml" extension takes the XSLT
         ' path.
         If Path.GetExtension(filename) = ".xml" Then
+            If Not dcXslBuilt Then
+                Exit Sub
+            End If
             ' The fixed temporary file is overwritten on each import and deleted after reading.
             Dim tmp As String = My.Application.Info.DirectoryPath & "\_tmp_"
             Dim xslt As New System.Xml.Xsl.XslCompiledTransform
@@ -155,10 +159,13 @@ Partial Public NotInheritable Class FrmMarcEditor
 
             Dim sr As New StreamReader(tmp, System.Text.Encoding.UTF8)
             Dim collect As New collectionType
-            Dim xmls As New Serialization.XmlSerializer(collect.GetType)
-            collect = xmls.Deserialize(sr)
-            sr.Close()
-            File.Delete(tmp)
+            Try
+                Dim xmls As New Serialization.XmlSerializer(collect.GetType)
+                collect = xmls.Deserialize(sr)
+            Finally
+                sr.Close()
+                File.Delete(tmp)
+            End Try
 
             marclist = MARCConverter.XML2MARC(collect)
         Else
@@ -198,6 +205,7 @@ Partial Public NotInheritable Class FrmMarcEditor
     ''' ordered with mainconvert='1' first, which the grouping below relies on.
     ''' </summary>
     Private Sub NorvilorDC2MARC21slim()
+        dcXslBuilt = False
         Dim db As New DbExecute
         Dim sql As String = "select a.tagid, subfield, mainconvert, dcelname, repeatable "
         sql &= "from lib_dccrosswalk a left join lib_bibtag c on a.tagid=c.tagid, lib_dcelement b " & _
@@ -210,8 +218,8 @@ Partial Public NotInheritable Class FrmMarcEditor
             If ex <> "" Then
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", formID, 24, "1") & ControlChars.CrLf & ex _
                                 , "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                Exit Sub
             End If
+            Exit Sub
         End If
 
         Dim map = (From r As DataRow In dt.AsEnumerable
@@ -384,6 +392,7 @@ Partial Public NotInheritable Class FrmMarcEditor
         sw.WriteLine("</xsl:stylesheet>")
         sw.Close()
         fs.Close()
+        dcXslBuilt = True
     End Sub
 #End Region
 
