@@ -281,6 +281,8 @@ Partial Public Class FrmMarcEditor
                             data = data.Replace(vbLf, "").Replace(vbCr, "")
                         Else
                             Dim i As Integer = 7
+                            ind1 = " "
+                            ind2 = " "
                             ' Horizon indicators are optional. A delimiter at column 7 means there
                             ' are none and data starts there. Otherwise ind1 is at 7 and data
                             ' starts at 9, or at 10 when column 8 also holds ind2.
@@ -447,7 +449,7 @@ Partial Public Class FrmMarcEditor
                             ' leaves 0x1F "aTitle".
                             Dim subfieldCtl As String = Regex.Match(value, "(?<=\x1F[_])[^\p{C}]+").ToString
                             If subfieldCtl <> "" Then
-                                value = Regex.Replace(value, "\x1F_" & subfieldCtl, "")
+                                value = Regex.Replace(value, "\x1F_" & Regex.Escape(subfieldCtl), "")
                             End If
 
                             value = value.Replace(Chr(&H1F), LibConfig.SubfieldCode)
