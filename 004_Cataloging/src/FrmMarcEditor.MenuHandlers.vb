@@ -41,7 +41,7 @@ Partial Public NotInheritable Class FrmMarcEditor
                                 ' character, goes to the authority column and is removed from the
                                 ' data.
                                 Dim auth = Regex.Match(subTmp, "(?<=\x1F[_])[^\p{C}]+").ToString
-                                If auth <> "" Then subTmp = Regex.Replace(subTmp, ("\x1F_" & auth), "")
+                                If auth <> "" Then subTmp = Regex.Replace(subTmp, ("\x1F_" & Regex.Escape(auth)), "")
                                 subTmp = subTmp.Replace(ChrW(31), Library.LibConfig.SubfieldCode)
                                 Dim i1, i2 As String
                                 ' Tags up to "009" are control fields with no indicators.
@@ -129,10 +129,11 @@ Partial Public NotInheritable Class FrmMarcEditor
         Dim tmpForm As New FrmAddTag(mngfile.Data.BibIndicator)
         If tmpForm.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' Authority tags and control fields are added empty, and their data cell is then
-            ' clicked in code. This picks the first row carrying that tag.
+            ' clicked in code. This picks the row just added with that tag.
             If GlobalVar.AuthorityTag.Contains(tmpForm.TagID) OrElse Not tmpForm.TagID > "009" Then
+                Dim oldRows As List(Of DataGridViewRow) = dgvWorkSheet.Rows.Cast(Of DataGridViewRow).ToList
                 AddTag(tmpForm.TagID, tmpForm.Indicator1, tmpForm.Indicator2, "", "", dgvWorkSheet.Rows.Count)
-                Dim row As DataGridViewRow = (From r As DataGridViewRow In dgvWorkSheet.Rows Where CStr(r.Cells(ColTag.Name).Value) = tmpForm.TagID).FirstOrDefault
+                Dim row As DataGridViewRow = (From r As DataGridViewRow In dgvWorkSheet.Rows Where CStr(r.Cells(ColTag.Name).Value) = tmpForm.TagID AndAlso Not oldRows.Contains(r)).FirstOrDefault
                 If row IsNot Nothing Then
                     ' Made current as a click would (the handler ends by selecting the current row).
                     dgvWorkSheet.CurrentCell = row.Cells(ColData.Index)
@@ -221,10 +222,20 @@ Partial Public NotInheritable Class FrmMarcEditor
                 End If
         End Select
 
-        AddHandler tmpTextbox.KeyUp, Sub(s1 As Object, e1 As KeyEventArgs) mpos = CType(s1, Windows.Forms.TextBox).SelectionStart
-        AddHandler tmpTextbox.MouseClick, Sub(s1 As Object, e1 As MouseEventArgs) mpos = CType(s1, Windows.Forms.TextBox).SelectionStart
+        RemoveHandler tmpTextbox.KeyUp, AddressOf editingTextbox_KeyUp
+        RemoveHandler tmpTextbox.MouseClick, AddressOf editingTextbox_MouseClick
+        AddHandler tmpTextbox.KeyUp, AddressOf editingTextbox_KeyUp
+        AddHandler tmpTextbox.MouseClick, AddressOf editingTextbox_MouseClick
 
         tmpTextbox = Nothing
+    End Sub
+
+    Private Sub editingTextbox_KeyUp(ByVal s1 As Object, ByVal e1 As KeyEventArgs)
+        mpos = CType(s1, Windows.Forms.TextBox).SelectionStart
+    End Sub
+
+    Private Sub editingTextbox_MouseClick(ByVal s1 As Object, ByVal e1 As MouseEventArgs)
+        mpos = CType(s1, Windows.Forms.TextBox).SelectionStart
     End Sub
 
     Private Sub dgvWorkSheet_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvWorkSheet.CellEndEdit
