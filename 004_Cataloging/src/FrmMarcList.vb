@@ -24,7 +24,7 @@ Public NotInheritable Class FrmMarcList
                     ' spaces, dropping control characters.
                     Dim title = String.Join(" ", Regex.Matches(dic("245")(0), "(?<=\x1F[ab])[^\p{C}]+").Cast(Of Match).Select(Function(mm) mm.ToString.Trim))
                     dgvTitle.Rows.Add(
-                        If(title, getMessage("[ไม่มีชื่อเรื่อง]")), m
+                        If(String.IsNullOrEmpty(title), getMessage("[ไม่มีชื่อเรื่อง]"), title), m
                     )
                 Else
                     dgvTitle.Rows.Add(getMessage("[ไม่มีชื่อเรื่อง]"), m)
@@ -38,7 +38,7 @@ Public NotInheritable Class FrmMarcList
         Next
 
         'แสดงข้อมูลเรื่องแรก
-        DisplayMarc(dgvTitle.Rows(0).Cells(ColMarc.Name).Value)
+        If dgvTitle.Rows.Count > 0 Then DisplayMarc(dgvTitle.Rows(0).Cells(ColMarc.Name).Value)
     End Sub
 
     Private Sub DisplayMarc(ByVal marc As String)
