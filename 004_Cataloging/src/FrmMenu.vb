@@ -173,8 +173,9 @@ Public NotInheritable Class FrmMenu
             Case "nodeItemGroup"
                 ' This runs as a modal dialog outside the main window and blocks the menu until it
                 ' is closed.
-                Dim f As New FrmItemGroup()
-                f.ShowDialog()
+                Using f As New FrmItemGroup()
+                    f.ShowDialog()
+                End Using
         End Select
     End Sub
 End Class
