@@ -220,17 +220,18 @@ Partial Public Class FrmNewOffline
         '' ==================================== Check Require Tag ================================================
         If _requireTags Is Nothing = False Then
             If _requireTags.Count > 0 Then
+                Dim missingTags As New List(Of String)(_requireTags)
                 ' A required tag counts as present only if some row for it still has text after
                 ' its subfield codes are stripped.
                 For Each o In (From r In dgvWorkSheet.Rows.Cast(Of DataGridViewRow)
-                               Where Not Regex.Replace(CStr(r.Cells(ColData.Name).Value), "\x1F[0-9a-z]", "").Trim = ""
+                               Where Not Regex.Replace(CStr(r.Cells(ColData.Name).Value), "\" & _subfieldCode & "[0-9a-z]", "").Trim = ""
                                Select CStr(r.Cells(ColTag.Name).Value)).Distinct
-                    ' Found tags are removed from _requireTags itself, so the list only shrinks
-                    ' until getInitialTemplate rebuilds it.
-                    If _requireTags.Contains(o) Then _requireTags.Remove(o)
+                    ' Found tags are removed from a copy, so _requireTags keeps every required tag
+                    ' for the next save.
+                    If missingTags.Contains(o) Then missingTags.Remove(o)
                 Next
-                If _requireTags.Count > 0 Then
-                    e.Result = "ไม่พบข้อมูลในเขตข้อมูล " & String.Join(", ", _requireTags)
+                If missingTags.Count > 0 Then
+                    e.Result = "ไม่พบข้อมูลในเขตข้อมูล " & String.Join(", ", missingTags)
                     MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", 1, 7, 9, "1") & ControlChars.NewLine & e.Result.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Exit Sub
                 End If
