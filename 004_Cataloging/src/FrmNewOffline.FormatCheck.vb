@@ -45,7 +45,7 @@ Partial Public Class FrmNewOffline
         Dim tempSbfData As Dictionary(Of String, List(Of String)) = Nothing
 
         For Each marcRow In marcDict
-            If marcRow.Key >= "900" Then Continue For
+            If marcRow.Key >= "900" AndAlso marcRow.Key <> "leader" Then Continue For
             Select Case marcRow.Key
                 Case "leader"
                     'กรณี Memory : Leader
