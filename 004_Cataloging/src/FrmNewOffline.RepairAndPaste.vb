@@ -70,10 +70,10 @@ Partial Public NotInheritable Class FrmNewOffline
                         If Mid(tmpData, 1, 6).Trim.Length <> 6 Then
                             tmpData = Now.ToString("yyMMdd", New System.Globalization.CultureInfo("th-TH")) & Mid(tmpData, 7)
                         End If
-                        ' Positions 15–17 hold the place code, and Substring needs the field to
-                        ' reach 18 characters. Blanks become '#' for the lookup, so "th " is
+                        ' Positions 15–17 hold the place code; a field shorter than 18 characters
+                        ' yields a shorter code. Blanks become '#' for the lookup, so "th " is
                         ' looked up as "th#".
-                        Dim countryCode As String = tmpData.Substring(15, 3).Replace("'", "''").Replace(" ", "#")
+                        Dim countryCode As String = Mid(tmpData, 16, 3).Replace("'", "''").Replace(" ", "#")
                         Dim rsCountryCode = mngFile.Data.Country.FirstOrDefault(Function(r) String.Compare(r.CntyCode, countryCode, True) = 0)
                         If rsCountryCode IsNot Nothing Then
                             ' A case-insensitive hit whose case differs rewrites the three
@@ -159,10 +159,10 @@ Partial Public NotInheritable Class FrmNewOffline
                             ' Subfields are rejoined with a space before every delimiter after the
                             ' first, then runs of whitespace shrink to one space. For example,
                             ' "aTitle :" and "bsub" become ChrW(31) "aTitle : " ChrW(31) "bsub".
-                            ' If every subfield was dropped, the field still holds the two
-                            ' indicators plus a lone delimiter, so the check below keeps it.
+                            ' If every subfield was dropped, the field is emptied so the check
+                            ' below removes it.
                             tmpData = lName & lInd2 & System.Text.RegularExpressions.Regex.Replace(ChrW(31) & String.Join(" " & ChrW(31), subList), "\s{2,}", " ")
-                            lData = tmpData
+                            lData = If(subList.Count = 0, "", tmpData)
                         End If
                 End Select
                 ' Emptied fields are removed, and a tag left with no fields is removed after this
@@ -299,7 +299,7 @@ Partial Public NotInheritable Class FrmNewOffline
                             Dim regx1 As New Text.RegularExpressions.Regex("(?<=\" & _subfieldCode & "[0-9a-z])[ ]", System.Text.RegularExpressions.RegexOptions.None)
                             Dim markStart As Integer
                             If ls_tagid <= "009" Then
-                                ls_tagdata = Trim(Mid(row, 5))
+                                ls_tagdata = Mid(row, 5).Trim(" "c, ChrW(9))
                                 ls_tagdata = Replace(ls_tagdata, ChrW(10), "")
                                 ls_tagdata = Replace(ls_tagdata, ChrW(13), "")
                             Else
