@@ -131,6 +131,7 @@ Partial Public NotInheritable Class FrmNonMarc
                         dgvAuthor.Rows(e.RowIndex).Cells(ColAtType.Name).Value = FIB.getResultControl(0).Text.Trim
                         dgvAuthor.Rows(e.RowIndex).Cells(ColAtName.Name).Value = FIB.getResultControl(1).Text.Trim
                     End If
+                    FIB.Dispose()
                 Case dgvSubTitle.Name
                     Dim FIB As New FrmInputBox(tabSubtitle.Text, "")
                     FIB.addTextBoxMultiLine(dgvSubTitle.Columns(ColStName.Name).HeaderText, dgvSubTitle.Rows(e.RowIndex).Cells(ColStName.Name).Value, True, AddressOf requireValue, 50)
@@ -139,6 +140,7 @@ Partial Public NotInheritable Class FrmNonMarc
                         ' trailing spaces and line breaks entered in the multi-line box are kept.
                         dgvSubTitle.Rows(e.RowIndex).Cells(ColStName.Name).Value = FIB.getResultControl(0).Text
                     End If
+                    FIB.Dispose()
                 Case dgvISBN.Name
                     Dim FIB As New FrmInputBox(tabISBN.Text, "")
                     FIB.addComboBox(dgvISBN.Columns(ColIsType.Name).HeaderText, dgvISBN.Rows(e.RowIndex).Cells(ColIsType.Name).Value, isnType.Values.ToList)
@@ -147,6 +149,7 @@ Partial Public NotInheritable Class FrmNonMarc
                         dgvISBN.Rows(e.RowIndex).Cells(ColIsType.Name).Value = FIB.getResultControl(0).Text.Trim
                         dgvISBN.Rows(e.RowIndex).Cells(ColIsName.Name).Value = FIB.getResultControl(1).Text.Trim
                     End If
+                    FIB.Dispose()
                 Case dgvPublication.Name
                     Dim FIB As New FrmInputBox(tabPublication.Text, "")
                     ' These three fields pass False and Nothing, so no single field is required.
@@ -164,6 +167,7 @@ Partial Public NotInheritable Class FrmNonMarc
                             dgvPublication.Rows(e.RowIndex).Cells(ColPbYear.Name).Value = FIB.getResultControl(2).Text.Trim
                         End If
                     End If
+                    FIB.Dispose()
                 Case dgvEdition.Name
                     Dim FIB As New FrmInputBox(tabEdition.Text, "")
                     FIB.addTextBox(dgvEdition.Columns(ColEdName.Name).HeaderText, dgvEdition.Rows(e.RowIndex).Cells(ColEdName.Name).Value, True, AddressOf requireValue, False)
@@ -180,6 +184,7 @@ Partial Public NotInheritable Class FrmNonMarc
                             dgvEdition.Rows(e.RowIndex).Cells(ColEdName.Name).Value = FIB.getResultControl(0).Text.Trim
                         End If
                     End If
+                    FIB.Dispose()
                 Case dgvSubject.Name
                     Dim FIB As New FrmInputBox(tabSubject.Text, "")
                     ' The subject dialog holds five fields and is widened before the fields are
@@ -204,6 +209,7 @@ Partial Public NotInheritable Class FrmNonMarc
                             dgvSubject.Rows(e.RowIndex).Cells(ColSjGeo.Name).Value = FIB.getResultControl(4).Text.Trim
                         End If
                     End If
+                    FIB.Dispose()
                 Case dgvPhysical.Name
                     Dim FIB As New FrmInputBox(tabPhysical.Text, "")
                     ' As with publication, none of the three physical fields is individually
@@ -220,6 +226,7 @@ Partial Public NotInheritable Class FrmNonMarc
                             dgvPhysical.Rows(e.RowIndex).Cells(ColPhDetail.Name).Value = FIB.getResultControl(2).Text.Trim
                         End If
                     End If
+                    FIB.Dispose()
                 Case dgvNote.Name
                     Dim FIB As New FrmInputBox(tabNote.Text, "")
                     ' Widened for the multi-line note box.
@@ -234,6 +241,7 @@ Partial Public NotInheritable Class FrmNonMarc
                         dgvNote.Rows(e.RowIndex).Cells(ColNtType.Name).Value = FIB.getResultControl(0).Text.Trim
                         dgvNote.Rows(e.RowIndex).Cells(ColNtName.Name).Value = FIB.getResultControl(1).Text.Trim
                     End If
+                    FIB.Dispose()
             End Select
         End With
     End Sub
