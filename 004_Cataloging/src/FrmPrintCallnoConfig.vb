@@ -35,9 +35,9 @@ Public NotInheritable Class FrmPrintCallnoConfig
 
 
     Private Sub loadCurrentConfig(config As FrmPrintCallno.CallnoLabelConfig)
-        ' FindString matches the first item that starts with the text; -1 when none matches leaves
+        ' FindStringExact matches the first item equal to the text; -1 when none matches leaves
         ' no paper type selected.
-        cmbDocType.SelectedIndex = cmbDocType.FindString(config.docType)
+        cmbDocType.SelectedIndex = cmbDocType.FindStringExact(config.docType)
         ' NumericUpDown throws when a value is outside Minimum..Maximum; Maximum is the default
         ' 100 and sizes need at least 0.1, rows and columns at least 1.
         nudWidth.Value = config.docWidth
