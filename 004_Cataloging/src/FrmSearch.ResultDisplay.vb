@@ -394,6 +394,7 @@ Partial Public NotInheritable Class FrmSearch
             If errmsg <> "" Then
                 ' The error code is built from the form id and the step, here 02.16.4.1.
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", formID, 4, "1") & ControlChars.NewLine & errmsg, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Me.Cursor = Cursors.Default
                 Return
             End If
 
@@ -413,6 +414,7 @@ Partial Public NotInheritable Class FrmSearch
             errmsg = db.GetError
             If errmsg <> "" Then
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", formID, 4, "2") & ControlChars.NewLine & errmsg, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Me.Cursor = Cursors.Default
                 Return
             End If
 
