@@ -44,7 +44,7 @@ Partial Public NotInheritable Class FrmSearch
     TableLayoutPanel3.Controls.Add(ach.TextboxBoolean, 0, minRow)
     AddHandler ach.TextboxBoolean.LostFocus, AddressOf UpdateCommand
     AddHandler ach.TextboxBoolean.Click, Sub()
-                                           Dim menuLoc As Point = Me.PointToClient(ach.TextboxBoolean.FindForm().PointToScreen(New Point(ach.TextboxBoolean.Left, ach.TextboxBoolean.Bottom)))
+                                           Dim menuLoc As Point = Me.PointToClient(ach.TextboxBoolean.Parent.PointToScreen(New Point(ach.TextboxBoolean.Left, ach.TextboxBoolean.Bottom)))
                                            ' The menu Tag records which row's box receives the
                                            ' chosen item; each lambda holds its own ach.
                                            cmsBoolean.Tag = ach.TextboxBoolean
@@ -57,7 +57,7 @@ Partial Public NotInheritable Class FrmSearch
     TableLayoutPanel3.Controls.Add(ach.TextboxField, 2, minRow)
     AddHandler ach.TextboxField.LostFocus, AddressOf UpdateCommand
     AddHandler ach.TextboxField.Click, Sub()
-                                         Dim menuLoc As Point = Me.PointToClient(ach.TextboxField.FindForm().PointToScreen(New Point(ach.TextboxField.Left, ach.TextboxField.Bottom)))
+                                         Dim menuLoc As Point = Me.PointToClient(ach.TextboxField.Parent.PointToScreen(New Point(ach.TextboxField.Left, ach.TextboxField.Bottom)))
                                          cmsField.Tag = ach.TextboxField
                                          cmsField.Show(Me, menuLoc)
                                        End Sub
@@ -65,7 +65,7 @@ Partial Public NotInheritable Class FrmSearch
     TableLayoutPanel3.Controls.Add(ach.TextboxOperation, 3, minRow)
     AddHandler ach.TextboxOperation.LostFocus, AddressOf UpdateCommand
     AddHandler ach.TextboxOperation.Click, Sub()
-                                             Dim menuLoc As Point = Me.PointToClient(ach.TextboxOperation.FindForm().PointToScreen(New Point(ach.TextboxOperation.Left, ach.TextboxOperation.Bottom)))
+                                             Dim menuLoc As Point = Me.PointToClient(ach.TextboxOperation.Parent.PointToScreen(New Point(ach.TextboxOperation.Left, ach.TextboxOperation.Bottom)))
                                              cmsOperation.Tag = ach.TextboxOperation
                                              cmsOperation.Show(Me, menuLoc)
                                            End Sub
@@ -73,7 +73,7 @@ Partial Public NotInheritable Class FrmSearch
     TableLayoutPanel3.Controls.Add(ach.TextboxValue, 4, minRow)
     AddHandler ach.TextboxValue.LostFocus, AddressOf UpdateCommand
     AddHandler ach.TextboxValue.Click, Sub()
-                                         Dim menuLoc As Point = Me.PointToClient(ach.TextboxValue.FindForm().PointToScreen(New Point(ach.TextboxValue.Left, ach.TextboxValue.Bottom)))
+                                         Dim menuLoc As Point = Me.PointToClient(ach.TextboxValue.Parent.PointToScreen(New Point(ach.TextboxValue.Left, ach.TextboxValue.Bottom)))
                                          cmsValue.Tag = ach.TextboxValue
                                          cmsValue.Show(Me, menuLoc)
                                        End Sub
@@ -81,7 +81,7 @@ Partial Public NotInheritable Class FrmSearch
     TableLayoutPanel3.Controls.Add(ach.TextboxGroup, 5, minRow)
     AddHandler ach.TextboxGroup.LostFocus, AddressOf UpdateCommand
     AddHandler ach.TextboxGroup.Click, Sub()
-                                         Dim menuLoc As Point = Me.PointToClient(ach.TextboxGroup.FindForm().PointToScreen(New Point(ach.TextboxGroup.Left, ach.TextboxGroup.Bottom)))
+                                         Dim menuLoc As Point = Me.PointToClient(ach.TextboxGroup.Parent.PointToScreen(New Point(ach.TextboxGroup.Left, ach.TextboxGroup.Bottom)))
                                          cmsGroup.Tag = ach.TextboxGroup
                                          cmsGroup.Show(Me, menuLoc)
                                        End Sub
@@ -178,17 +178,18 @@ Partial Public NotInheritable Class FrmSearch
 
   Private Sub cmsOperation_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles cmsOperation.ItemClicked
     Dim txtField As Control = TableLayoutPanel3.Controls("txtField" & Strings.Right(CType(cmsOperation.Tag, Control).Name, 2))
+    Dim opText As String = e.ClickedItem.Text
     Select Case CType(txtField.Tag, AdvSearchFrom)
       Case AdvSearchFrom.Mattype, AdvSearchFrom.Language, AdvSearchFrom.Location
         ' List fields take only "=" or "<>"; any other choice is written as "=".
-        If e.ClickedItem.Text <> "=" AndAlso e.ClickedItem.Text <> "<>" Then
-          e.ClickedItem.Text = "="
+        If opText <> "=" AndAlso opText <> "<>" Then
+          opText = "="
         End If
     End Select
 
-    CType(cmsOperation.Tag, Control).Text = e.ClickedItem.Text
+    CType(cmsOperation.Tag, Control).Text = opText
 
-    Select Case e.ClickedItem.Text
+    Select Case opText
       Case "Is null", "Is not null"
         ' Null tests need no value, so the value box is cleared. UpdateCommand keeps such rows
         ' despite the empty value.
@@ -228,6 +229,7 @@ Partial Public NotInheritable Class FrmSearch
       ' Rows with an empty value column are drawn bold italic as headings.
       e.Graphics.DrawString(itemName, If(value = "", fi, Me.Font), b, e.Bounds.X, e.Bounds.Y)
     End Using
+    fi.Dispose()
 
   End Sub
 
