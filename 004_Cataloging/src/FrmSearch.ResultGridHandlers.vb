@@ -175,6 +175,7 @@ Partial Public NotInheritable Class FrmSearch
 
         Dim frm2 = New FrmItem(bibID, row.itemid, OpenMode.Update)
         frm2.ShowDialog()
+        frm2.Dispose()
 
     End Sub
     Private Sub cmiCopy_Click(sender As Object, e As System.EventArgs) Handles cmiCopy.Click
@@ -253,6 +254,11 @@ Partial Public NotInheritable Class FrmSearch
         ' Check-in opens only after a holding is confirmed with OK.
         If holdingForm.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
 
+        If Not System.IO.File.Exists(My.Application.Info.DirectoryPath & "\SerialControl\SerialControl.exe") Then
+            MessageBox.Show(getMessage("ระบบไม่รองรับงานวารสารและสิ่งพิมพ์ต่อเนื่อง"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
+
         Dim assy As [Assembly] = [Assembly].LoadFrom(My.Application.Info.DirectoryPath & "\SerialControl\SerialControl.exe")
         Dim formType As Type = assy.GetType(assy.GetName().Name & ".FrmMainCheckin")
         Dim isCastable As Boolean = GetType(ItfMainCheckin).IsAssignableFrom(formType)
@@ -260,11 +266,13 @@ Partial Public NotInheritable Class FrmSearch
         If isCastable Then  'จะต้อง assign ได้ ถึงจะ cast
             ' Any check-in form of the same type already among the parent's controls is disposed,
             ' so only one stays open.
-            For Each ctrl As Control In Me.Parent.Controls
-                If ctrl.GetType() Is formType Then
-                    ctrl.Dispose()
-                End If
-            Next
+            If Me.Parent IsNot Nothing Then
+                For Each ctrl As Control In Me.Parent.Controls
+                    If ctrl.GetType() Is formType Then
+                        ctrl.Dispose()
+                    End If
+                Next
+            End If
 
             Dim checkinFrm As ItfMainCheckin = DirectCast(Activator.CreateInstance(formType), ItfMainCheckin)
             ' An empty holding ID opens the form in HoldingEdit mode; otherwise it opens in
@@ -303,6 +311,7 @@ Partial Public NotInheritable Class FrmSearch
 
         Dim frm As New FrmBibHistory(bibID)
         frm.ShowDialog()
+        frm.Dispose()
 
     End Sub
     Private Sub cmiBrowse_Click(sender As Object, e As System.EventArgs) Handles cmiBrowse.Click
