@@ -33,7 +33,7 @@ Public NotInheritable Class FrmUpLink
 
         If path = "" AndAlso db.GetError <> "" Then
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "00", formID, 1, "1") & vbCrLf & db.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-        Else
+        ElseIf path <> "" Then
             picPath = path.Split("|")(0)
             dwnPath = path.Split("|")(1)
         End If
