@@ -46,13 +46,16 @@ Public NotInheritable Class FrmViewDC
             Else
                 Dim fs As New FileStream(filename, FileMode.Create, FileAccess.Write, FileShare.Read)
                 Dim sw As New StreamWriter(fs, System.Text.Encoding.UTF8)
+                Try
                 For Each dr As DataGridViewRow In dgvDC.Rows
                     ' One "Field: value" line per grid row, so a repeated element appears on
                     ' several lines.
                     sw.WriteLine(CStr(dr.Cells(ColField.Name).Value) & ": " & CStr(dr.Cells(ColValue.Name).Value))
                 Next
+                Finally
                 sw.Close()
                 fs.Close()
+                End Try
             End If
             MessageBox.Show("ส่งออกเรียบร้อยแล้ว", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
@@ -115,6 +118,7 @@ Public NotInheritable Class FrmViewDC
         ' export. FileMode.Create truncates, so hand edits to this file are lost.
         Dim fs As New FileStream(My.Application.Info.DirectoryPath & "\Cataloging\XSL\MARC21slim2NorvilorDC.xsl", FileMode.Create, FileAccess.Write, FileShare.Read)
         Dim sw As New StreamWriter(fs, System.Text.Encoding.UTF8)
+        Try
         sw.WriteLine("<?xml version=""1.0"" encoding=""UTF-8"" ?>")
         ' exclude-result-prefixes keeps the marc namespace declaration out of the exported XML.
         sw.WriteLine("<xsl:stylesheet version=""1.0"" xmlns:norvilor=""http://www.library.example/"" xmlns:marc=""http://www.loc.gov/MARC21/slim"" xmlns:dc=""http://purl.org/dc/elements/1.1/"" xmlns:xsl=""http://www.w3.org/1999/XSL/Transform"" exclude-result-prefixes=""marc"">")
@@ -240,8 +244,10 @@ Public NotInheritable Class FrmViewDC
         sw.WriteLine("</norvilor:Description>")
         sw.WriteLine(" </xsl:template>")
         sw.WriteLine("</xsl:stylesheet>")
+        Finally
         sw.Close()
         fs.Close()
+        End Try
     End Sub
 
 
