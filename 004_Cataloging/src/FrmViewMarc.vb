@@ -110,7 +110,7 @@ Public NotInheritable Class FrmViewMarc
                 ' Compared as text, tags 001 to 009 are control fields, which have no indicators.
                 If currentField <= "009" Then
                     marcToDisplay.Append(vbTab)
-                    marcToDisplay.Append(fieldName(i).Replace(Chr(30), ""))
+                    If i < fieldName.Length Then marcToDisplay.Append(fieldName(i).Replace(Chr(30), ""))
                 Else
                     If i < fieldName.Length Then
                         marcToDisplay.Append(Mid(fieldName(i), 1, 2) & vbTab)
@@ -149,11 +149,16 @@ Public NotInheritable Class FrmViewMarc
         End Try
         Dim ss As New lmsservice.ServiceSoapClient
         ss.Endpoint.Address = e
-        Dim marc = ss.downloadMarc(bibid)
-        ' The service returns bytes, which are decoded as UTF-8 and parsed like text passed to
-        ' AddRecord.
-        Dim marcString = Encoding.UTF8.GetString(marc)
-        Return getBibRecord(marcString)
+        Try
+            Dim marc = ss.downloadMarc(bibid)
+            ss.Close()
+            ' The service returns bytes, which are decoded as UTF-8 and parsed like text passed to
+            ' AddRecord.
+            Dim marcString = Encoding.UTF8.GetString(marc)
+            Return getBibRecord(marcString)
+        Finally
+            If ss.State <> System.ServiceModel.CommunicationState.Closed Then ss.Abort()
+        End Try
     End Function
 
 End Class
