@@ -101,6 +101,7 @@ Public NotInheritable Class FrmViewRDA
         End If
 
         Dim dtAbb As DataTable = getAbbreviation()
+        If dtAbb Is Nothing Then dtAbb = New DataTable()
 
         For Each item As KeyValuePair(Of String, List(Of String)) In dict.Where(Function(k) k.Key = "245" OrElse
                                                                              k.Key = "260" OrElse
@@ -135,8 +136,9 @@ Public NotInheritable Class FrmViewRDA
         End If
 
         ' Select Case True takes the first case that matches. Record types with no case here get
-        ' no 336–338 fields. Dictionary.Add throws if the record already holds 336, 337 or 338.
+        ' no 336–338 fields. A record that already holds 336, 337 or 338 gets none of them added.
         Select Case True
+            Case dict.ContainsKey("336") OrElse dict.ContainsKey("337") OrElse dict.ContainsKey("338")
             Case System.Text.RegularExpressions.Regex.IsMatch(potential, "[at]")
                 dict.Add("336", {String.Format("##{0}atext {0}2rdacontent", ChrW(31))}.ToList())
                 dict.Add("337", {String.Format("##{0}aunmediated {0}2rdamedia", ChrW(31))}.ToList())
@@ -224,13 +226,15 @@ Public NotInheritable Class FrmViewRDA
         ' The extension comes from dlgSave, not from the filename argument. Any name not ending in
         ' ".txt" is written as MARCXML.
         If System.IO.Path.GetExtension(dlgSave.FileName) = ".txt" Then
-            Dim fs As New IO.FileStream(filename, IO.FileMode.Create, IO.FileAccess.Write, IO.FileShare.Read)
+            Using fs As New IO.FileStream(filename, IO.FileMode.Create, IO.FileAccess.Write, IO.FileShare.Read)
 
-            Dim sw As New System.IO.StreamWriter(fs, System.Text.Encoding.UTF8)
-            sw.WriteLine(_getMARC)
-            ' Closing the writer also closes fs.
-            sw.Close()
-            fs.Close()
+                Using sw As New System.IO.StreamWriter(fs, System.Text.Encoding.UTF8)
+                    sw.WriteLine(_getMARC)
+                    ' Closing the writer also closes fs.
+                    sw.Close()
+                End Using
+                fs.Close()
+            End Using
         Else
             Dim marc As collectionType = MARCConverter.MARC2XML(_getMARC, recordTypeType.Bibliographic)
 
@@ -245,10 +249,11 @@ Public NotInheritable Class FrmViewRDA
 
             Dim serialize As New Xml.Serialization.XmlSerializer(marc.GetType)
 
-            Dim streamWriter As XmlWriter = XmlWriter.Create(filename, xmlSetting)
-            serialize.Serialize(streamWriter, marc, xmlNS)
-            streamWriter.Flush()
-            streamWriter.Close()
+            Using streamWriter As XmlWriter = XmlWriter.Create(filename, xmlSetting)
+                serialize.Serialize(streamWriter, marc, xmlNS)
+                streamWriter.Flush()
+                streamWriter.Close()
+            End Using
         End If
 
         MessageBox.Show(getMessage("บันทึกข้อมูลเรียบร้อยแล้ว"), "", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
