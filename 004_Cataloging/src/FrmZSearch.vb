@@ -171,7 +171,8 @@ Public NotInheritable Class FrmZSearch
                 ' The term is encoded in the server's query character set, then read back through
                 ' the system default code page, so the query string carries those bytes one
                 ' character each rather than the original text.
-                query.Append("""" + Encoding.Default.GetString(encoder.GetBytes(_key)) + """ ")
+                ' Backslashes and double quotes in the term are escaped with a backslash.
+                query.Append("""" + Encoding.Default.GetString(encoder.GetBytes(_key)).Replace("\", "\\").Replace("""", "\""") + """ ")
 
                 Dim prefix_query As IPrefixQuery = IPrefixQueryFactory.Create(query.ToString)
 
