@@ -110,6 +110,7 @@ Public Class MARCConverter
             cData = New StringBuilder
             DirLength = New StringBuilder
             startPos = 0
+            currPos = 0
             'Inject control fields starting with the directory strings
             For Each cf As controlFieldType In m.controlfield
                 If cf.Value Is Nothing Then Continue For
@@ -346,6 +347,8 @@ Public Class MARCConverter
                             If LastMarcID.ContainsKey(fs.TagID) AndAlso fs.Repeat <> "1" Then
                                 Continue For
                             End If
+                        Else
+                            Continue For
                         End If
                     End If
                 Else
@@ -376,8 +379,8 @@ Public Class MARCConverter
                     Case "008"
                         Dim map As String() = fs.Subfield(0).Split("-"c)
                         ' The value is cut to the range length, e.g. "35-37" keeps 3 characters. A
-                        ' shorter value makes Substring throw.
-                        item = item.Substring(0, CInt(map(map.Length - 1)) - CInt(map(0)) + 1)
+                        ' shorter value is padded with spaces.
+                        item = item.PadRight(CInt(map(map.Length - 1)) - CInt(map(0)) + 1).Substring(0, CInt(map(map.Length - 1)) - CInt(map(0)) + 1)
                         Dim ls As String = LastMarcID(fs.TagID)(0)
                         LastMarcID(fs.TagID)(0) = ls.Substring(0, CInt(map(0))) & item & ls.Substring(CInt(map(map.Length - 1)) + 1)
                     Case Else
@@ -429,14 +432,14 @@ Public Class MARCConverter
                         ' allows after a parse error.
                         Dim ldr As String = dict.First(Function(kv) kv.Key = "leader").Value.Item(0)
                         ' Mid is 1-based: Mid(ldr, 8) starts at leader position 7 and Mid(ldr, 7)
-                        ' at position 6. IsMatch searches the whole remainder from there.
-                        If Regex.IsMatch(Mid(ldr, 8), "[c]", RegexOptions.IgnoreCase) Then
+                        ' at position 6. IsMatch checks only that single character.
+                        If Regex.IsMatch(Mid(ldr, 8, 1), "[c]", RegexOptions.IgnoreCase) Then
                             lst.Add("collection")
-                        ElseIf Regex.IsMatch(Mid(ldr, 7), "[acdt]", RegexOptions.IgnoreCase) Then
+                        ElseIf Regex.IsMatch(Mid(ldr, 7, 1), "[acdt]", RegexOptions.IgnoreCase) Then
                             lst.Add("text")
-                        ElseIf Regex.IsMatch(Mid(ldr, 7), "[efgk]", RegexOptions.IgnoreCase) Then
+                        ElseIf Regex.IsMatch(Mid(ldr, 7, 1), "[efgk]", RegexOptions.IgnoreCase) Then
                             lst.Add("image")
-                        ElseIf Regex.IsMatch(Mid(ldr, 7), "[ij]", RegexOptions.IgnoreCase) Then
+                        ElseIf Regex.IsMatch(Mid(ldr, 7, 1), "[ij]", RegexOptions.IgnoreCase) Then
                             lst.Add("sound")
                         Else
                             lst.Add("no type provided")
@@ -450,9 +453,8 @@ Public Class MARCConverter
                         Dim ldr As String = dict.First(Function(kv) kv.Key = "leader").Value.Item(0)
                         For Each sub1 In t.Subfield
                             Dim subs = sub1.Split("-"c)
-                            ' Leader ranges are passed to Mid unchanged, so they are read as
-                            ' 1-based here.
-                            lst.Add(Mid(ldr, CInt(subs.First), CInt(subs.Last()) - CInt(subs.First) + 1))
+                            ' The +1 turns the 0-based leader range into Mid's 1-based start.
+                            lst.Add(Mid(ldr, CInt(subs.First) + 1, CInt(subs.Last()) - CInt(subs.First) + 1))
                         Next
                         If lst.Count > 0 Then
                             If Not result.ContainsKey(t.EleName) Then result.Add(t.EleName, New List(Of String))
@@ -461,6 +463,7 @@ Public Class MARCConverter
                     End If
                 Case "008"
                     Dim lst As New List(Of String)
+                    If Not dict.ContainsKey("008") Then Continue For
                     Dim zero08 As String = dict.First(Function(kv) kv.Key = "008").Value.Item(0)
                     For Each sub1 In t.Subfield
                         Dim subs = sub1.Split("-"c)
