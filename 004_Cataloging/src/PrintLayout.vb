@@ -92,7 +92,8 @@ Public Class PrintLayout
             rptSection.Remove()
             xDoc.Root.Add(r.Elements)     'add the children of ReportSection directly under the root
             ' This removal only runs for files that had ReportSections.
-            xDoc.Descendants.FirstOrDefault(Function(d) d.Name.LocalName = "ReportParametersLayout").Remove()   'remove unused
+            Dim pLayout As XElement = xDoc.Descendants.FirstOrDefault(Function(d) d.Name.LocalName = "ReportParametersLayout")
+            If pLayout IsNot Nothing Then pLayout.Remove()   'remove unused
         End If
 
         ''// change namespace
