@@ -54,7 +54,7 @@ Public Class PrintMarcLayout
         width(2) = CDbl(getNodeProperty(listCollection(2), "Width", "0").Replace("cm", ""))
         ' The last column takes the leftover width, for example 21.59 - 2.54 - 2.54 - 10 - 0.1 =
         ' 6.41 cm. Widths must be stored in cm for CDbl to parse them.
-        setNodeProperty(listCollection(3), "Width", pageWidth - leftMargin - rightMargin - width.Sum - 0.1 & "cm")
+        setNodeProperty(listCollection(3), "Width", If(printDoc.DefaultPageSettings.Landscape, pageHeight, pageWidth) - leftMargin - rightMargin - width.Sum - 0.1 & "cm")
 
         changeVersion(xdoc)
 
