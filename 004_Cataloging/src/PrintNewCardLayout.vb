@@ -1,4 +1,5 @@
 Imports System.Xml.Linq
+Imports System.Globalization
 Public Class PrintNewCardLayout
     Inherits PrintLayout
     ''' <summary>
@@ -28,33 +29,34 @@ Public Class PrintNewCardLayout
         Dim xn As XElement = findFirstNode(xdoc, "Page", "")
         ' PaperSize gives the portrait dimensions, so landscape swaps height and width.
         If printDoc.DefaultPageSettings.Landscape Then
-            setNodeProperty(xn, "PageHeight", pageWidth & "cm")
-            setNodeProperty(xn, "PageWidth", pageHeight & "cm")
+            setNodeProperty(xn, "PageHeight", pageWidth.ToString(CultureInfo.InvariantCulture) & "cm")
+            setNodeProperty(xn, "PageWidth", pageHeight.ToString(CultureInfo.InvariantCulture) & "cm")
         Else
-            setNodeProperty(xn, "PageHeight", pageHeight & "cm")
-            setNodeProperty(xn, "PageWidth", pageWidth & "cm")
+            setNodeProperty(xn, "PageHeight", pageHeight.ToString(CultureInfo.InvariantCulture) & "cm")
+            setNodeProperty(xn, "PageWidth", pageWidth.ToString(CultureInfo.InvariantCulture) & "cm")
         End If
-        setNodeProperty(xn, "LeftMargin", leftMargin & "cm")
-        setNodeProperty(xn, "RightMargin", rightMargin & "cm")
-        setNodeProperty(xn, "TopMargin", topMargin & "cm")
-        setNodeProperty(xn, "BottomMargin", bottomMargin & "cm")
+        setNodeProperty(xn, "LeftMargin", leftMargin.ToString(CultureInfo.InvariantCulture) & "cm")
+        setNodeProperty(xn, "RightMargin", rightMargin.ToString(CultureInfo.InvariantCulture) & "cm")
+        setNodeProperty(xn, "TopMargin", topMargin.ToString(CultureInfo.InvariantCulture) & "cm")
+        setNodeProperty(xn, "BottomMargin", bottomMargin.ToString(CultureInfo.InvariantCulture) & "cm")
 
         ' Tablix1 must exist with at least two TablixColumn elements, or this throws.
         Dim tablix As XElement = xdoc.Descendants().FirstOrDefault(Function(d) d.Name.LocalName = "Tablix" AndAlso d.Attribute("Name").Value = "Tablix1")
         Dim listCollection As IEnumerable(Of XElement) = tablix.Descendants().Where(Function(d) d.Name.LocalName = "TablixColumn")
         ' width(1) has indices 0 and 1, and index 1 stays 0, so Sum is the first column alone.
         Dim width(1) As Double
-        width(0) = CDbl(getNodeProperty(listCollection(0), "Width", "0").Replace("cm", ""))
+        width(0) = Double.Parse(getNodeProperty(listCollection(0), "Width", "0").Replace("cm", ""), CultureInfo.InvariantCulture)
         ' The second column fills the rest, for example 21.59 - 2.54 - 2.54 - 5 - 0.1 = 11.41 cm.
         ' The first width must be stored in cm.
-        setNodeProperty(listCollection(1), "Width", pageWidth - leftMargin - rightMargin - width.Sum - 0.1 & "cm")
+        setNodeProperty(listCollection(1), "Width", (If(printDoc.DefaultPageSettings.Landscape, pageHeight, pageWidth) - leftMargin - rightMargin - width.Sum - 0.1).ToString(CultureInfo.InvariantCulture) & "cm")
 
         changeVersion(xdoc)
 
-        ' A failed save is dropped silently, so the file keeps its previous layout.
+        ' A failed save is passed on to the caller, and the file keeps its previous layout.
         Try
             xdoc.Save(rdlcName)
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 End Class
