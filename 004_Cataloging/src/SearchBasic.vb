@@ -269,7 +269,7 @@ Public Class SearchBasic
                     strTotalSQL = "select count(itemid) from lib_item where lower(itemid) like :Keyword " & (If(searchLocID = "0", "", "and locationid=:Location")) & " and controlstatus<>0"
 
 
-                    strFacetSQL = "select distinct itemid from lib_item where lower(itemid) like :Keyword " & (If(searchLocID = "0", "", "and locationid=:Location")) & " and controlstatus<>0"
+                    strFacetSQL = "select distinct bibid from lib_item where lower(itemid) like :Keyword " & (If(searchLocID = "0", "", "and locationid=:Location")) & " and controlstatus<>0"
                 Else
                     strIndexSQL = "select b.bibid, b.itemid keyword, f.title, b.itemid from (" & _
                                    "select rownum mynum, a.* from " & _
