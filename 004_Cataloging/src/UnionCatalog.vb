@@ -28,11 +28,13 @@ Public Class UnionCatalog
 		ucuri = BelsaVik.Parameters.getParam("UnionCatalog")
 		' If no service address is configured, the method returns False without showing a message.
 		If ucuri = "" Then Return False
-		Dim endpoint As New EndpointAddress(ucuri)
+		Dim endpoint As EndpointAddress
 		' A plain request probes the address first. On any failure a warning is shown, False is
 		' returned and uc is left unchanged.
-		Dim request As WebRequest = WebRequest.Create(endpoint.ToString())
+		Dim request As WebRequest
 		Try
+			endpoint = New EndpointAddress(ucuri)
+			request = WebRequest.Create(endpoint.ToString())
 			If BelsaVik.LocalSettings.Default.ProxyUsed Then 'ใช้ Proxy หรือเปล่า
 				Dim RegKey As Microsoft.Win32.RegistryKey
 				ProxyRegPath = "Software\Microsoft\Windows\CurrentVersion\Internet Settings"
