@@ -67,6 +67,7 @@ Partial Public Class UscMarcEditorMenu
             Try
                 LocalSettings.Default.WorksheetFont = dlgFont.Font
                 LocalSettings.Default.Save()
+                RaiseEvent MenuGridFontChange(LocalSettings.Default.WorksheetFont)
             Catch ex As Exception
                 MessageBox.Show(MessageLanguage.getMessage(GetType(FrmMarcEditor), "ไม่สามารถกำหนดแบบอักษรได้ เนื่องจาก {0}", ex.ToString), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End Try
