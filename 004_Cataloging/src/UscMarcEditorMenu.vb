@@ -21,14 +21,15 @@ Partial Public Class UscMarcEditorMenu
     Public Event MenuHelpMarc As MenuHelpMarcEventHandler
 
     Private Sub btnHistory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHistory.Click
-        Dim frm As New FrmBibHistory(Me.BibID)
-        frm.ShowDialog(Me)
+        Using frm As New FrmBibHistory(Me.BibID)
+            frm.ShowDialog(Me)
+        End Using
     End Sub
     Private Sub btnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelp.Click
         RaiseEvent MenuHelpMarc()
     End Sub
     Private Sub btnUCUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUCUp.Click
-        Dim frm As New FrmInputBox("ระบบสหบรรณานุกรม", "โปรดกรอกชื่อผู้ใช้และรหัสผ่าน")
+        Using frm As New FrmInputBox("ระบบสหบรรณานุกรม", "โปรดกรอกชื่อผู้ใช้และรหัสผ่าน")
         frm.addTextBox("ชื่อผู้ใช้", "", True, New FrmInputBox.FuncCheck(AddressOf GlobalFunction.requireValue), False)
         frm.addTextBox("รหัสผ่าน", "", True, New FrmInputBox.FuncCheck(AddressOf GlobalFunction.requireValue), True)
         If frm.ShowDialog <> Windows.Forms.DialogResult.OK Then Return
@@ -44,6 +45,7 @@ Partial Public Class UscMarcEditorMenu
         Dim marcText As String = GlobalFunction.getMarcRecord(Me.BibID, False)
 
         Me.Cursor = Cursors.WaitCursor
+        Try
         Dim rectype As lmsservice.RecordType
         Dim SystemMessage As String = ""
         Dim bibID2 As String = ""
@@ -57,7 +59,10 @@ Partial Public Class UscMarcEditorMenu
         Else
             MessageBox.Show(SystemMessage, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End If
-        Me.Cursor = Cursors.Default
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+        End Using
     End Sub
     Private Sub btnPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreview.Click
         If Me.BibID <> "" Then
@@ -75,7 +80,7 @@ Partial Public Class UscMarcEditorMenu
             Return
         End If
 
-        Dim frmHoldingList As New FrmHoldingList(Me.BibID)
+        Using frmHoldingList As New FrmHoldingList(Me.BibID)
         If frmHoldingList.ShowDialog <> Windows.Forms.DialogResult.OK Then Return
 
         ' The serials module is loaded at run time from SerialControl\SerialControl.exe under the
@@ -88,9 +93,9 @@ Partial Public Class UscMarcEditorMenu
         ' If that type does not implement ItfMainCheckin, the click ends without opening anything
         ' or showing a message.
         If impl Then
-            ' Any open instance of the same form type among the parent's controls is disposed
+            ' Any open instance of the same form type among the main form's MDI children is disposed
             ' before a new one is created.
-            For Each con As Control In Me.Parent.Controls
+            For Each con As Form In PublicVar.MainForm.MdiChildren
                 If con.GetType Is tp Then
                     con.Dispose()
                 End If
@@ -104,6 +109,7 @@ Partial Public Class UscMarcEditorMenu
             frm.WindowState = FormWindowState.Maximized
             frm.Show()
         End If
+        End Using
     End Sub
     Private Sub btnItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnItem.Click
         Dim frm As New FrmItemList
