@@ -115,7 +115,7 @@ Public NotInheritable Class FrmBookCover
                 upload.StartUpload({New FileUploader.UploadTarget(updUrl, dlgOpenFile.FileName, "", "", "b" & _bibno.ToString("00000000"), imgType, imgCode, "", "")})
             End If
         Else
-            If removeUnsuccess Then FlowLayoutPanel1.Controls.Remove(wbs)
+            If removeUnsuccess Then FlowLayoutPanel1.Controls.Remove(wbs) : wbs.Dispose()
         End If
     End Sub
 
@@ -167,10 +167,12 @@ Public NotInheritable Class FrmBookCover
         ' reloaded instead.
         If wbtmp.Name.StartsWith("wbsTC") AndAlso FlowLayoutPanel1.Controls.Count > 1 Then
             FlowLayoutPanel1.Controls.Remove(wbtmp)
+            wbtmp.Dispose()
         Else
             Dim brs As New ImageOnBrowser
+            Dim br As Action(Of WebBrowser, Boolean) = AddressOf Me.browseAndUpload
             Dim srcUrl As String = dwnUrl & "/" & _bibno & "/" & _bibno & "-" & wbtmp.Name.Replace("wbs", "").ToLower & "-t.gif"
-            brs.NavigateUrl(wbtmp, srcUrl, True, "", Nothing, wbtmp, False)
+            brs.NavigateUrl(wbtmp, srcUrl, True, "", br, wbtmp, False)
         End If
 
     End Sub
