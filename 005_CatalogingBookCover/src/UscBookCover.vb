@@ -1,5 +1,6 @@
 Public Class UscBookCover
     Private _bibno As Integer
+    Private _hasBib As Boolean = False
     Private _ViewOnly As Boolean = False
 
     Property ViewOnly As Boolean
@@ -16,11 +17,13 @@ Public Class UscBookCover
     ''' Accepts ids like b123: every b is removed, and anything left that is not numeric is ignored.
     ''' </summary>
     Sub Nevigate(ByVal bibid As String)
+        _hasBib = False
         If bibid Is Nothing Then Exit Sub
         bibid = bibid.Replace("b", "")
         If Not IsNumeric(bibid) Then Exit Sub
 
         _bibno = CInt(bibid)
+        _hasBib = True
         ' The thumbnail is cleared first (Mono's WebBrowser throws on a Nothing Url, where Windows
         ' shows about:blank).
         wbsCover.Navigate("about:blank")
@@ -39,7 +42,7 @@ Public Class UscBookCover
     End Sub
 
     Private Sub btnCover_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCover.Click
-        If Not IsNumeric(_bibno) Then Exit Sub
+        If Not _hasBib Then Exit Sub
 
         Dim fBkC As New FrmBookCover(_bibno)
         fBkC.ShowDialog()
