@@ -418,8 +418,10 @@ Public Class CheckoutPolicy
 
 
         Catch ex As Exception
-            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", _
-                                          "03", FormID, "2", "2") + " " + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            If ShowMsgBox Then
+                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", _
+                                              "03", FormID, "2", "2") + " " + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            End If
             NoCir = True
             Return False
         End Try
