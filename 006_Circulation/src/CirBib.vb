@@ -129,9 +129,8 @@ Public Class CirBib
         sql &= "    where(h.bibid = :bibid )"
         sql &= "    and h.holdstatus in ('0','1','5') "
         sql &= "     and h.holdtype = 1 "
-        ' Both orderings sort by userid first, so queue number or date only orders holds within
-        ' one patron.
-        If orderbyqueue Then sql &= "   order by  h.userid, h.queueno asc" Else sql &= "   order by h.userid, h.holddate desc, h.holdtime"
+        ' The date ordering sorts by userid first, so date only orders holds within one patron.
+        If orderbyqueue Then sql &= "   order by  h.queueno asc" Else sql &= "   order by h.userid, h.holddate desc, h.holdtime"
 
         Dim params As SQLParam() = {New SQLParam(":bibid", bibid, OracleDbType.Varchar2, 100)}
         Dim db As New DbExecute
