@@ -10,7 +10,7 @@ Public Class CirItem
     Const FormID As Integer = 9
     Dim strSQL As String
     ''' <summary>
-    ''' Set only when the item query succeeds with no rows. It is never reset to False, so a reused
+    ''' Set when the item query fails or succeeds with no rows. It is never reset to False, so a reused
     ''' instance keeps it after a later successful load.
     ''' </summary>
     Public itemNotFound As Boolean = False
@@ -508,6 +508,8 @@ Public Class CirItem
         If IsNothing(res) Then
             If dbex.GetError <> "" Then
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", FormID, 11, 0) & vbNewLine & dbex.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                itemNotFound = True
+                Return False
             End If
 
         ElseIf res.Rows.Count = 0 Then
@@ -588,9 +590,8 @@ Public Class CirItem
 
             End With
         End If
-        ' Returns True on every path, including a database error and an empty result. Only the
-        ' empty result sets itemNotFound, so after an error the fields keep whatever values they
-        ' held before.
+        ' Returns True on every other path, including an empty result. A database error returns
+        ' False above and sets itemNotFound, as the empty result does.
         Return True
     End Function
 
@@ -658,11 +659,11 @@ Public Class CirItem
     Public Function IsMainItemIncir() As String
         Dim Sql As String
         Dim res As String
-        Sql = "select c.duedate from lib_circulation "
+        Sql = "select c.duedate from lib_circulation c "
         Sql &= " where c.itemid = ( select itemid "
         Sql &= " from lib_accompanying"
         Sql &= " where itemidlinkto= :itemid ) "
-        Sql &= " and c.returndate not null "
+        Sql &= " and c.returndate is null "
         Dim sqlarg() As BelsaVik.Database.SQLParam = {New BelsaVik.Database.SQLParam(":itemid", itemid, OracleDbType.Varchar2, 100)}
         Dim dbex As New BelsaVik.Database.DbExecute
         res = dbex.GetResult(Sql, sqlarg)
@@ -715,6 +716,9 @@ Public Class CirItem
                 New BelsaVik.Database.SQLParam(":itemid", itemid, OracleDbType.Varchar2, 100)}
         Dim dbex As New BelsaVik.Database.DbExecute
         dbex.Execute(strSQL, sqlarg)
+        If dbex.GetError <> "" Then
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", FormID, 21, 1) & vbNewLine & dbex.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
     End Sub
 
     Public Function ItemCirPeriod() As Integer
