@@ -36,6 +36,7 @@ Public Class CirItfCat
                 If form.ShowDialog() = DialogResult.OK Then
                     Y = act.getBibID
                 End If
+                form.Dispose()
             End If
         Else
             MessageBox.Show("Project Cataloging Not Found", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -58,6 +59,7 @@ Public Class CirItfCat
                 If form.ShowDialog() = DialogResult.OK Then
                     Y = act.getItemID
                 End If
+                form.Dispose()
             End If
         Else
             MessageBox.Show("Project Cataloging Not Found", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
