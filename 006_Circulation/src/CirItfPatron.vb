@@ -41,6 +41,7 @@ Public Class CirItfPatron
                     ' Any result other than OK, including closing the window, leaves the id empty.
                     userid = ptsearch.sUserID
                 End If
+                fm.Dispose()
             End If
         Else
             MessageBox.Show("Project Patron Not Found", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -76,6 +77,7 @@ Public Class CirItfPatron
                 If rest = Windows.Forms.DialogResult.OK Then
                     userid = ptsearch.sOfficerID
                 End If
+                fm.Dispose()
             End If
         Else
             MessageBox.Show("Project Patron Not Found", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -107,6 +109,7 @@ Public Class CirItfPatron
                 Dim rest = fm.ShowDialog()
                 If rest = Windows.Forms.DialogResult.OK Then
                 End If
+                fm.Dispose()
 
             End If
         Else
@@ -138,6 +141,7 @@ Public Class CirItfPatron
                 Dim rest = fm.ShowDialog()
                 If rest = Windows.Forms.DialogResult.OK Then
                 End If
+                fm.Dispose()
             End If
         Else
             MessageBox.Show("Project Patron Not Found", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -171,8 +175,9 @@ Public Class CirItfPatron
                     Dim rest = fm.ShowDialog()
                     If rest = Windows.Forms.DialogResult.OK Then
                     End If
+                    fm.Dispose()
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
         Else
