@@ -160,6 +160,10 @@ Public Class CirMailMsg
     ''' </summary>
     Public Function Send() As Boolean
         errmsg_ = ""
+        If IsNothing(mailMsg) Then
+            errmsg_ = "Mail template not loaded."
+            Return False
+        End If
         replaceBody()
         Dim mailer As New BelsaVik.SendMail
         mailer.mailto = PatronMail
