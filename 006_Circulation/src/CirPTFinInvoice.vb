@@ -82,7 +82,7 @@ Public Class CirPTFinInvoice
                 comm.Transaction = oraTran
 
                 Try
-                    comm = New OracleClient.OracleCommand("GETFININVOICECODE", db.Conn)
+                    comm.CommandText = "GETFININVOICECODE"
                     comm.CommandType = System.Data.CommandType.StoredProcedure
 
                     comm.CreateParameter()
@@ -102,6 +102,7 @@ Public Class CirPTFinInvoice
                     MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", formID, 2, "1") & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
                 Finally
+                    comm.Dispose()
                     db.CloseConn()
                 End Try
             End If
