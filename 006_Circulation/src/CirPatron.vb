@@ -439,11 +439,11 @@ Public Class CirPatron
         Dim sqlParam() As Database.SQLParam
         strSQL = " select * from lib_ptblock "
         strSQL &= " where userid = :userid "
-        If Not IsNothing(type) Then  '---ถ้าไม่ระบุ type ไม่ต้อง where ด้วย
-            strSQL &= " and blockcode = :type "
+        If CInt(type) <> 0 Then  '---ถ้าไม่ระบุ type ไม่ต้อง where ด้วย
+            strSQL &= " and blockid = :type "
             sqlParam = New Database.SQLParam() _
             {New Database.SQLParam(":userid", PatronID, Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100), _
-             New Database.SQLParam(":type", type.ToString, Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100)}
+             New Database.SQLParam(":type", CInt(type).ToString, Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100)}
         Else
             sqlParam = New Database.SQLParam() {New Database.SQLParam(":userid", PatronID, Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100)}
         End If
@@ -930,7 +930,7 @@ Public Class CirPatron
                         End If
                         dtHardBlock.Rows.Add(New Object() {BelsaVik.MessageLanguage.getMessage(Me.GetType, msgGrace, coPolicy.maxdayblock, fintineperiod, finepriod.ToString("N2")), dtem.itemid, dtem.Barcode, dtem.title, dtem.itemclassName & " (" & dtem.collectionName & ")", checkoutdate.ToString("dd MMM yyyy", Thread.CurrentThread.CurrentUICulture), Dates.DateTime.to_LongTime(dr("checkouttime").ToString), duedate.ToString("dd MMM yyyy", Thread.CurrentThread.CurrentUICulture), duetime})
                     ElseIf compdate > duedate And diffDay_da < coPolicy.maxdayblock Then
-                        msgGrace = msg5
+                        If fnPolicy.finetype = FinePolicy.efinetype.day Then msgGrace = msg4 Else msgGrace = msg5
                         dtSoftBlock.Rows.Add(New Object() {String.Format(msgGrace, fintineperiod, finepriod.ToString("N2")), dtem.itemid, dtem.Barcode, dtem.title, dtem.itemclassName & " (" & dtem.collectionName & ")", checkoutdate.ToString("dd MMM yyyy", Thread.CurrentThread.CurrentUICulture), Dates.DateTime.to_LongTime(dr("checkouttime").ToString), duedate.ToString("dd MMM yyyy", Thread.CurrentThread.CurrentUICulture), duetime})
                     End If
                 End If
@@ -1320,7 +1320,7 @@ Public Class CirPatron
     End Function
 
     Public Function DDRequestCount() As Integer
-        strSQL = " select  count(*) as count from lib_ddrequest c "
+        strSQL = " select  count(*) as count from (select c.* from lib_ddrequest c "
         strSQL &= "     left join lib_item i on i.itemid  = c.itemid "
         strSQL &= "     left join lib_ddlocation l on l.ddlocationid = c.ddlocationid "
         strSQL &= "     left join lib_ptuser u on c.userid = u.userid "
@@ -1330,7 +1330,7 @@ Public Class CirPatron
         strSQL &= "     left join lib_itemclass ic on ic.itemclassid = i.itemclassid "
         strSQL &= " where ddreqstatus in ('0','1','5') "
         strSQL &= " and c.userid = :userid "
-        strSQL &= " order by c.ddreqdate desc,  c.ddreqtime desc "
+        strSQL &= " order by c.ddreqdate desc,  c.ddreqtime desc ) "
 
         Dim sqlparams() As Database.SQLParam = New Database.SQLParam() {New Database.SQLParam(":userid", PatronID, Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100)}
         Dim db As New BelsaVik.Database.DbExecute
