@@ -181,7 +181,7 @@ Public Class CirUtil
         Dim sql As String = ""
         sql = " select "
         If BelsaVik.LocalSettings.Default.SysCulture.ToString = "en" Then
-            sql = sql & "nvl(m.fnameeng || ' ' || m.lnameeng ,m.fnamethai || ' ' || m.lnamethai)  as officername"
+            sql = sql & "nvl(trim(m.fnameeng || ' ' || m.lnameeng) ,m.fnamethai || ' ' || m.lnamethai)  as officername"
         Else
             sql = sql & "m.fnamethai || ' ' || m.lnamethai as officername"
         End If
