@@ -409,10 +409,10 @@ Public Class Circulation
                 strSQL &= " where userid = :userid and itemid = :itemid "
                 strSQL &= " and checkoutdate = :checkoutdate and checkouttime = :checkouttime"
                 cmd.Parameters.Clear()
-                cmd.Parameters.Add(":userid", CurrentCheckout.userid)
-                cmd.Parameters.Add(":itemid", CurrentCheckout.itemid)
-                cmd.Parameters.Add(":checkoutdate", CurrentCheckout.Checkoutdate)
-                cmd.Parameters.Add(":checkouttime", CurrentCheckout.CheckoutTime)
+                cmd.Parameters.Add(":userid", newCheckout.userid)
+                cmd.Parameters.Add(":itemid", newCheckout.itemid)
+                cmd.Parameters.Add(":checkoutdate", newCheckout.Checkoutdate)
+                cmd.Parameters.Add(":checkouttime", newCheckout.CheckoutTime)
                 cmd.CommandText = strSQL
                 myReader = cmd.ExecuteReader
                 If myReader.Read Then
@@ -482,7 +482,7 @@ Public Class Circulation
                     strSQL = "insert into lib_circulation (cirid, userid , itemid, checkouttype"
                     strSQL &= ", checkoutdate, checkouttime, duedate, duetime,  renew, cirflag, cirnote, borrofficer, periodtype, vtcidcheckout)"
                     strSQL &= "values( lib_circulation_seq.nextval, :userid , :itemid , :checkouttype"
-                    strSQL &= ",:checkoutdate, :checkouttime, :duedate, :duetime,  :renew, 0, '', :borrofficer, :periodtype, :vtcidcheckout )"
+                    strSQL &= ",:checkoutdate, :checkouttime, :duedate, :duetime,  :renew, 0, '', :borrofficer, :periodtype, :vtcidcheckout ) returning cirid into :ucirid"
                     cmd.Parameters.Clear()
                     cmd.Parameters.Add(":userid", newCheckout.userid)
                     cmd.Parameters.Add(":itemid", newCheckout.itemid)
@@ -492,12 +492,14 @@ Public Class Circulation
                     cmd.Parameters.Add(":duedate", newCheckout.Duedate)
                     cmd.Parameters.Add(":duetime", newCheckout.DueTime)
                     cmd.Parameters.Add(":renew", currentrenew)
-                    cmd.Parameters.Add(":periodtype", newCheckout.periodtype)
                     cmd.Parameters.Add(":borrofficer", newCheckout.borOfficerid)
+                    cmd.Parameters.Add(":periodtype", newCheckout.periodtype)
                     cmd.Parameters.Add(":vtcidcheckout", PublicVar.VirtualID)
+                    cmd.Parameters.Add(":ucirid", ODP.OracleDbType.Int64, ParameterDirection.ReturnValue)
 
                     cmd.CommandText = strSQL
                     cmd.ExecuteNonQuery()
+                    cirid = cmd.Parameters(":ucirid").Value.ToString
 
 
                     ' Only the counter is raised. The item stays in the on-loan status it already
@@ -519,7 +521,7 @@ Public Class Circulation
             End Try
             ' The insurance held for the closed loan is refunded, then charged again for the new
             ' loan unless the patron type and location are exempt.
-            If CirMod.PartDeposit And Parameters.getParamBool("CirPartInsure") Then
+            If alert = "" AndAlso CirMod.PartDeposit And Parameters.getParamBool("CirPartInsure") Then
                 Dim deposit As New CirDeposit(CurrentCheckout.userid)
                 Dim res As Boolean = deposit.InsureRefund(CurrentCheckout.CirID)
                 Dim cpatron As New CirPatron(CurrentCheckout.userid, True)
@@ -1420,9 +1422,8 @@ Public Class Circulation
                     If Me.POCheckout.cirperiodtype = 1 Then 'Hour
                         cirCompanycheckoutnew.DueTime = duedate.ToString("HHmmss")
                         cirCompanycheckoutnew.periodtype = "1"
-                    Else
-                        POCheckout.cirperiodtype = 0 'Day
-                        cirCompanycheckoutnew.DueTime = duedate.ToString("HHmmss")
+                    ElseIf Me.POCheckout.cirperiodtype = 0 Then 'Day
+                        cirCompanycheckoutnew.DueTime = ""
                         cirCompanycheckoutnew.periodtype = "0"
                     End If
 
@@ -2172,7 +2173,7 @@ Public Class Circulation
                 strSQL = "insert into lib_circulation (cirid, userid , itemid , checkouttype"
                 strSQL &= ", checkoutdate, checkouttime, duedate, duetime,  renew, cirflag, cirnote, borrofficer, periodtype ,vtcidcheckout)"
                 strSQL &= " values( lib_circulation_seq.nextval, :userid , :itemid , :checkouttype"
-                strSQL &= ", :checkoutdate, :checkouttime, :duedate, :duetime, 0, 0, '', :borrofficer, :periodtype ,:vtcidcheckout)"
+                strSQL &= ", :checkoutdate, :checkouttime, :duedate, :duetime, 0, 0, '', :borrofficer, :periodtype ,:vtcidcheckout) returning cirid into :ucirid"
                 cmd.Parameters.Add(":userid", patron.rPatronid)
                 cmd.Parameters.Add(":itemid", item.itemid)
                 cmd.Parameters.Add(":checkouttype", CirMod.CirculationType)
@@ -2183,9 +2184,11 @@ Public Class Circulation
                 cmd.Parameters.Add(":borrofficer", CirMod.UserOfficer)
                 cmd.Parameters.Add(":periodtype", periodtype)
                 cmd.Parameters.Add(":vtcidcheckout", PublicVar.VirtualID)
+                cmd.Parameters.Add(":ucirid", ODP.OracleDbType.Int64, ParameterDirection.ReturnValue)
 
                 cmd.CommandText = strSQL
                 cmd.ExecuteNonQuery()
+                cirid = cmd.Parameters(":ucirid").Value.ToString
 
                 strSQL = "update lib_item set countcheckout = countcheckout + 1, "
                 strSQL &= " itemstatusid = :itemstatusid "
@@ -2567,7 +2570,7 @@ Public Class Circulation
         itemFine = Fine.CalFine(current, POFine, True)
         current.Itemfine = itemFine
 
-        If totalRFine + itemFine >= 0.0 Then patron.PatronBlock(3)
+        If totalRFine + itemFine > 0.0 Then patron.PatronBlock(3)
 
         'Update Circulation for Close Transaction
         sucess = transCheckin(current, Returntype)
@@ -2941,7 +2944,9 @@ Public Class Circulation
                             "", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Return False
         Else
-            curtbl = curtbl.Select("ddreqtypeid = 1").CopyToDataTable()
+            Dim rdrows() As DataRow = curtbl.Select("ddreqtypeid = 1")
+            If rdrows.Length = 0 Then Return False
+            curtbl = rdrows.CopyToDataTable()
             If curtbl.Rows.Count = 0 Then Return False
 
             If OverrideOccupied Then   ' จากการถามในตอนต้น กรณีครบจำนวนการยืม
