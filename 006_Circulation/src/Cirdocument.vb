@@ -66,6 +66,7 @@ Public Class Cirdocument
         Dim psPageSize As New Printing.PaperSize
         psPageSize.RawKind = Printing.PaperKind.A4
         psPageSetting.PaperSize = psPageSize
+        ReportViewer1.SetPageSettings(psPageSetting)
         ReportViewer1.SetDisplayMode(Microsoft.Reporting.WinForms.DisplayMode.PrintLayout)
         ReportViewer1.RefreshReport()
     End Sub
@@ -77,6 +78,7 @@ Public Class Cirdocument
             Dim frm As New FrmCirDocs(type, dtsource, reportpath, datasourcename)
             frm.Text = reportdisplayname
             frm.Show()
+            Return True
         Catch ex As Exception
             Return False
         End Try
