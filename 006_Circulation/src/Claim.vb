@@ -36,11 +36,12 @@ Public Class Claim
     ''' <summary>
     ''' Returns the reminder count. The first call for a user, item and type creates the row at 1
     ''' whatever plusClaimTime says; later calls add one only when plusClaimTime is True. Returns 0
-    ''' when the connection does not open.
+    ''' when the connection does not open or the work is rolled back.
     ''' </summary>
     Public Function FindClaim(ByVal userid As String, ByVal itemid As String, ByVal plusClaimTime As Boolean) As Integer
         Dim times As Integer = 0
         Dim isUpdateClaim As Boolean = False
+        Dim rowExists As Boolean = False
         Dim fidate As String() = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd hh24miss", True).Split(" ")
 
         Dim db As New BelsaVik.Database.DbExecute
@@ -71,18 +72,23 @@ Public Class Claim
                     ' No row leaves times at 0, which leads to the insert below; a stored 0 or
                     ' null also counts as 0 through nvl.
                     If Myreader.Read Then
+                        rowExists = True
                         times = CInt(Myreader.GetValue(0))
                     End If
 
                     '2. Insert Claim
                     If times = 0 Then
                         times = 1
-                        strSQL = "insert into lib_claim(userid, itemid, claimtype, times) values(:userid, :itemid, :claimtype, :times)"
+                        If rowExists Then
+                            strSQL = "update lib_claim set times= :times where userid= :userid and itemid= :itemid and claimtype= :claimtype"
+                        Else
+                            strSQL = "insert into lib_claim(times, userid, itemid, claimtype) values(:times, :userid, :itemid, :claimtype)"
+                        End If
                         comm.Parameters.Clear()
+                        comm.Parameters.Add(":times", times.ToString)
                         comm.Parameters.Add(":userid", userid)
                         comm.Parameters.Add(":itemid", itemid)
                         comm.Parameters.Add(":claimtype", claimtype.ToString)
-                        comm.Parameters.Add(":times", times.ToString)
                         comm.CommandText = strSQL
                         comm.ExecuteNonQuery()
 
@@ -114,6 +120,9 @@ Public Class Claim
 
                     '4. Insert to ClaimHistory
                     If isUpdateClaim Then
+                        comm.Parameters.Clear()
+                        comm.CommandText = "lock table lib_claimhistory in exclusive mode"
+                        comm.ExecuteNonQuery()
                         ' History is written only when lib_claim was inserted or updated, so a
                         ' call without plusClaimTime on an existing row leaves no trace.
                         strSQL = "insert into lib_claimhistory (claimhisid, claimdate, claimtime ,claimtype, userid, itemid ) "
@@ -135,6 +144,7 @@ Public Class Claim
                 Catch ex As Exception
                     MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", FormID, 6, "1") & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     oraTran.Rollback()
+                    times = 0
                 Finally
                     .CloseConn()
                 End Try
@@ -181,6 +191,9 @@ Public Class Claim
                     comm.ExecuteNonQuery()
 
                     '4. Insert to ClaimHistory
+                    comm.Parameters.Clear()
+                    comm.CommandText = "lock table lib_claimhistory in exclusive mode"
+                    comm.ExecuteNonQuery()
                     strSQL = "insert into lib_claimhistory (claimhisid, claimdate, claimtime ,claimtype, userid, itemid ) "
                     strSQL &= " values ((select nvl(max(claimhisid),0)+1 from lib_claimhistory ), :claimdate, :claimtime ,:claimtype, :userid, :itemid) "
                     comm.Parameters.Clear()
