@@ -209,6 +209,7 @@ Public Class DDRequest
                     cmd.Parameters.Add(":ddreqid", delID)
                     Dim rd As OracleDataReader = cmd.ExecuteReader
                     If rd.Read Then Itemid = rd.GetValue(0).ToString
+                    rd.Close()
                     strSQL = " update lib_ddrequest set ddreqstatus = 4 "
                     strSQL &= " , processdate = :pdate"
                     strSQL &= " , processtime = :ptime"
