@@ -502,7 +502,7 @@ Public Class Fine
                     invid &= "00001" & nowyear
                 End If
 
-                invid = "O" & invid & nowyear
+                invid = "O" & invid
                 strSQL = "insert into lib_cirinvoice (clientid,invoiceid) "
                 strSQL &= " values( :clientid, :invoiceid)"
                 cmd.Parameters.Clear()
@@ -1304,9 +1304,9 @@ Public Class Fine
                     cmd.Parameters.Add(":startmoney", currentpay.startmoney)
                     cmd.Parameters.Add(":paymoney", currentpay.Total)
                     cmd.Parameters.Add(":totalmoney", currentpay.Total)
-                    cmd.Parameters.Add(":transacdate", "")
-                    cmd.Parameters.Add(":transactime", "")
-                    cmd.Parameters.Add(":transacofficer", "")
+                    cmd.Parameters.Add(":transacdate", arrDateServerNow(0))
+                    cmd.Parameters.Add(":transactime", arrDateServerNow(1))
+                    cmd.Parameters.Add(":transacofficer", CirMod.UserOfficer)
                     cmd.Parameters.Add(":userid", currentpay.userid)
                     cmd.CommandText = strSQL
                     cmd.ExecuteNonQuery()
@@ -1595,7 +1595,7 @@ Public Class Fine
             ' The deposit is given back outside the database transaction. This happens only for a
             ' payment stored with cpid "2" and only when CirMod.PartDeposit is set, and its
             ' outcome replaces result.
-            If CirMod.PartDeposit And cancelPay.cpid = "2" Then
+            If result AndAlso CirMod.PartDeposit And cancelPay.cpid = "2" Then
                 Dim newD As New CirDeposit(cancelPay.userid)
                 result = newD.CancelPayFines(cancelPay.realPay, cf)
             End If
