@@ -109,7 +109,7 @@ Public Class FinePolicy
                 ' rates.
                 MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "ไม่พบกฎอัตราค่าปรับ โปรดตรวจสอบนโยบายยืมคืน ที่ " & vbNewLine & _
                                                                   "งานผู้ดูแลระบบ > งานบริการยืมคืน > นโยบายยืมคืน > แท็ปนโยบายยืมคืน " & vbNewLine & _
-                                                         "สำหรับสาขาห้องสมุด {0} " + vbNewLine + "ประเภททรัพยากร {1} " & vbNewLine & "ประเภทสมาชิก {2}", CirUtil.GetLocationName(LibConfig.LocationID), CirMod.getItemClassName(itemclass), CirMod.getPatrontypeName(pttype)), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                                                         "สำหรับสาขาห้องสมุด {0} " + vbNewLine + "ประเภททรัพยากร {1} " & vbNewLine & "ประเภทสมาชิก {2}", CirUtil.GetLocationName(itemlocationid), CirMod.getItemClassName(itemclass), CirMod.getPatrontypeName(pttype)), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             ElseIf dt.Rows.Count > 0 Then
                 ' Only the first row is used.
                 finerate = dt.Rows.Item(0).Item("FINE")
@@ -189,7 +189,7 @@ Public Class FinePolicy
             ElseIf dt.Rows.Count = 0 Then
                 MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "ไม่พบกฎรูปแบบการปรับ โปรดตรวจสอบนโยบายด้านทรัพยากร ที่ " & vbNewLine & _
                                                                        "งานผู้ดูแลระบบ > งานบริการยืมคืน > นโยบายยืมคืน > แท็ปนโยบายด้านทรัพยากร " & vbNewLine & _
-                                                              "สำหรับสาขาห้องสมุด {0} " + vbNewLine + "ประเภททรัพยากร {1}", CirUtil.GetLocationName(LibConfig.LocationID), CirMod.getItemClassName(itemclass)), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                                                              "สำหรับสาขาห้องสมุด {0} " + vbNewLine + "ประเภททรัพยากร {1}", CirUtil.GetLocationName(itemlocationid), CirMod.getItemClassName(itemclass)), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             ElseIf dt.Rows.Count > 0 Then
                 ' A non-numeric FINETYPE throws, and getRule then returns False. A number outside
                 ' 0 to 2 leaves the daily default.
