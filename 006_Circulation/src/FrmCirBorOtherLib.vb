@@ -37,9 +37,10 @@ Partial Public Class FrmCirBorOtherLib
             AndAlso Not BelsaVik.Member.UserPrivilege.Permission("BORPRIVFLAG") Then
             MessageBox.Show(Me.getMessage("คุณไม่มีสิทธิทำรายการขอยืม"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
-            ' BeginInvoke only queues the close. The rest of Refresh still runs, and the form
+            ' BeginInvoke only queues the close. Refresh stops here, and the form
             ' closes after this handler returns.
             Me.BeginInvoke(New Windows.Forms.MethodInvoker(AddressOf unloadMe))
+            Exit Sub
         End If
         'Uc Patron
         gbxPatron.Controls.Clear()
