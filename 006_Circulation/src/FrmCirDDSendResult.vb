@@ -56,7 +56,7 @@ Public Class FrmCirDDSendResult
             ofd.Title = "Open File Dialog"
             ofd.InitialDirectory = "C:\"
             ofd.Filter = _
-            "All files (*.*)|*.*|All files (*.*)|*.*"
+            "PDF files (*.pdf)|*.pdf|PDF and image files (*.pdf, *.bmp, *.png, *.jpg, *.jpeg)|*.pdf;*.bmp;*.png;*.jpg;*.jpeg"
             ofd.FilterIndex = 2
             ofd.RestoreDirectory = True
 
@@ -89,13 +89,13 @@ Public Class FrmCirDDSendResult
                     pbUploadComplete.Image = My.Resources.Complete16
 
                     btnEvidence.Enabled = True
+                    txtEvidence.Text = fname
                 End If
 
                 Me.Cursor = Cursors.Default
             End Sub
 
             uploader.StartUpload(listTargets.ToArray())
-            txtEvidence.Text = fname
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", FormID, 1, "1") & vbNewLine & ex.Message, _
                             "", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -317,6 +317,9 @@ Public Class FrmCirDDSendResult
                                                        MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then ' ต้องการเติมเงินประกัน
                                     CirItfPatron.LoadPatronDeposit(objPatron.rPatronid)
                                     objPatron.CurrentDeposit = CirPatron.GetCurrentDeposit(objPatron.rPatronid)
+                                    If CType(objPatron.CurrentDeposit, Double) < objread.DDREQGRPSUMPAY Then
+                                        Exit Sub
+                                    End If
                                 Else
                                     Exit Sub
                                 End If
@@ -391,7 +394,7 @@ Public Class FrmCirDDSendResult
                 '----ส่วนของรายการทรัพยากรในใบนำส่ง-----
                 Dim grprow As DataRow
                 For Each grprow In dt.Rows
-                    If ddreqstatus = "6" Then '-----รับสำเร็จ---
+                    If grprow("ddreqstatus").ToString = "6" Then '-----รับสำเร็จ---
                         '------ข้อมูลใน grid รายการที่ส่งสำเร็จ------
                         dgvDDGRPItemSend.Rows.Add(New Object() { _
                                                   grprow("barcode").ToString(),
@@ -475,6 +478,8 @@ Public Class FrmCirDDSendResult
                 End If
                 If dt.Rows(0)("ddexamdate").ToString <> "" And dt.Rows(0)("ddexamtime").ToString <> "" Then
                     txtexamdatetime.Text = BelsaVik.Dates.DateTime.to_ShortDate(dt.Rows(0)("ddexamdate").ToString) & " " & BelsaVik.Dates.DateTime.to_LongTime(dt.Rows(0)("ddexamtime").ToString)
+                Else
+                    txtexamdatetime.Text = ""
                 End If
                 txtGRPCODE.BackColor = System.Drawing.SystemColors.Window
                 txtGRPCODE.Text = dt.Rows(0)("ddreqgrpcode").ToString()
