@@ -147,6 +147,7 @@ Partial Public Class FrmCirDoc
         ' The path is relative to the application folder. The source name "dtcheckout" must match
         ' the dataset in the rdlc.
         Me.ReportViewer1.LocalReport.ReportPath = My.Application.Info.DirectoryPath & "\Circulation\Document\rptCheckoutList.rdlc"
+        RemoveHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
         AddHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
         ' Clearing first ensures only this document's table is bound when the viewer is reused.
         Me.ReportViewer1.LocalReport.DataSources.Clear()
@@ -290,6 +291,7 @@ Partial Public Class FrmCirDoc
         Dim psize As New Printing.PaperSize()
         psize.RawKind = Printing.PaperKind.A4
         ps.PaperSize = psize
+        Me.ReportViewer1.SetPageSettings(ps)
 
         Me.ReportViewer1.SetDisplayMode(DisplayMode.PrintLayout)
         Me.ReportViewer1.RefreshReport()
@@ -423,6 +425,7 @@ Partial Public Class FrmCirDoc
         Dim psize As New Printing.PaperSize()
         psize.RawKind = Printing.PaperKind.A4
         ps.PaperSize = psize
+        Me.ReportViewer1.SetPageSettings(ps)
 
         Me.ReportViewer1.SetDisplayMode(DisplayMode.PrintLayout)
         Me.ReportViewer1.RefreshReport()
