@@ -48,9 +48,11 @@ Public Class FrmCirDocs
             Dim psPageSize As New Printing.PaperSize
             psPageSize.RawKind = Printing.PaperKind.A4
             psPageSetting.PaperSize = psPageSize
+            ReportViewer1.SetPageSettings(psPageSetting)
             ReportViewer1.SetDisplayMode(Microsoft.Reporting.WinForms.DisplayMode.PrintLayout)
             ReportViewer1.RefreshReport()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class
