@@ -251,7 +251,8 @@ Public Class FrmCirEditHold
     ''' </summary>
     Private Sub txtQueueNew_TextChanged(sender As Object, e As EventArgs) Handles txtQueueNew.TextChanged
         If (txtQueueNew.Text = "") Then Exit Sub
-        Dim queueNo As Integer = CInt(txtQueueNew.Text)
+        Dim queueNo As Integer
+        If Not Integer.TryParse(txtQueueNew.Text, queueNo) Then Exit Sub
         Select Case HoldType
             Case 0
                 CheckQueItem(queueNo)
@@ -299,7 +300,7 @@ Public Class FrmCirEditHold
             DTPAfterDate.Value = StartDate.AddDays(Holdday)
         Else
             Dim dDate As Date = GetExpectDate(dt, StartDate, currentQueue)
-            DTPAfterDate.Value = dDate
+            If dDate >= DTPAfterDate.MinDate Then DTPAfterDate.Value = dDate
         End If
         displayQueue(dt)
     End Sub
@@ -427,9 +428,9 @@ Public Class FrmCirEditHold
             strSQL &= " nvl(f.prefixabbnamethai,f.prefixabbnameeng) || nvl( m.fnamethai, m.fnameeng) || ' ' || nvl( m.lnamethai, m.lnameeng) as Patronname "
         End If
 
-        strSQL &= "from lib_ptofficer f join lib_ptmember m on m.memberid = f.memberid "
+        strSQL &= "from lib_ptofficer o join lib_ptmember m on m.memberid = o.memberid "
         strSQL &= " left join lib_prefix f on f.prefixid = m.prefixid "
-        strSQL &= " where f.officerid = :officerid "
+        strSQL &= " where o.officerid = :officerid "
 
         Dim param() As Database.SQLParam = {New Database.SQLParam(":officerid", officerid, OracleDbType.Varchar2, 100)}
         Dim dbExec As New Database.DbExecute
