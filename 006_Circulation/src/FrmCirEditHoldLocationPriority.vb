@@ -99,21 +99,19 @@ Public Class FrmCirEditHoldLocationPriority
 
         dgvEdithold.EndEdit()
         ' Numbering starts at 1 only when the first stored queue number was above 1, and at 0
-        ' otherwise. The loop below advances firstqueueno, so another Preview click takes its
-        ' start from that advanced value. For example, three rows numbered from 0 leave it at 3,
-        ' so the next preview starts at 1.
-        firstqueueno = If(firstqueueno > 1, 1, 0)
-        Dim queuenocounter As Integer = firstqueueno
+        ' otherwise. The loop below advances a local counter, so another Preview click takes its
+        ' start from the same stored value.
+        Dim queuenocounter As Integer = If(firstqueueno > 1, 1, 0)
         For Each row As DataGridViewRow In dgvEdithold.Rows
-            row.Cells("colHoldeditholdqueueno").Value = firstqueueno.ToString
-            firstqueueno += 1
+            row.Cells("colHoldeditholdqueueno").Value = queuenocounter.ToString
+            queuenocounter += 1
         Next
         dgvEdithold.Refresh()
         Application.DoEvents()
     End Sub
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
-        If dgvEdithold.Rows.Count < 0 Then
+        If dgvEdithold.Rows.Count = 0 Then
             Return
         End If
         Dim b = TransacEditQueue()
