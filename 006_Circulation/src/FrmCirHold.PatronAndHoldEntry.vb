@@ -101,9 +101,9 @@ Partial Public Class FrmCirHold
                 ' may replace it later.
                 cbolocation.SelectedValue = CDec("99")
 
-                ' Both combos bind to the same DataTable in the form's BindingContext. They share
-                ' one position, so choosing a location in one moves the other too.
-                cbolocationbib.DataSource = dtlocation
+                ' Both combos show the same DataTable. The title combo binds through its own
+                ' DataView, so each combo keeps its own position.
+                cbolocationbib.DataSource = New DataView(dtlocation)
                 cbolocationbib.ValueMember = "locationid"
                 cbolocationbib.DisplayMember = "locationnamethai"
                 cbolocationbib.SelectedValue = CDec("99")
