@@ -85,7 +85,7 @@ Partial Public Class FrmCirHold
                         MessageBox.Show(getMessage("ไม่อนุญาตให้แก้ไขคิวรับรายการชื่อ") & Title.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Continue For
                     End If
-                    Dim frmEditQ As New FrmCirEditHold(0, rCoppybID, oldqueue)
+                    Using frmEditQ As New FrmCirEditHold(0, rCoppybID, oldqueue)
                     ' Cancel leaves the whole handler, so later checked rows are not offered and
                     ' the list is not reloaded. Retry only shows a message and moves on to the
                     ' next checked row without reopening the dialog.
@@ -109,6 +109,7 @@ Partial Public Class FrmCirHold
                         Case DialogResult.Retry
                             MsgBox(getMessage("ลองอีกครั้ง"))
                     End Select
+                    End Using
                 End If
             Next
 
@@ -543,9 +544,10 @@ Partial Public Class FrmCirHold
     End Sub
 
     Private Sub lnkSearchPatron_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkSearchPatron.LinkClicked
-        Patronid = CirItfPatron.LoadSearchUser()
+        Dim searchid As String = CirItfPatron.LoadSearchUser()
         ' An empty id means the search was closed without choosing a patron.
-        If Patronid <> "" Then
+        If searchid <> "" Then
+            Patronid = searchid
             txtPatroncode.Text = CirPatron.GetpatronCode(Patronid)
 
             Dim complete As Boolean = True
