@@ -524,11 +524,12 @@ Public Class FrmCirInhouse
                 ' returntime. It must therefore run before the row added below reads
                 ' objInhouse.returndate. Those two fields are set before the connection opens, so
                 ' they hold server time whatever the transaction's result.
-                TransacReturnInhouse(objInhouse)
+                Dim isReturned As Boolean = TransacReturnInhouse(objInhouse)
                 ' This reloads the borrow tab for the currently selected patron, who may differ
                 ' from the one returning the item.
                 ShowInhouseNotReturn()
                 ' The date column on this tab shows the return date, not the checkout date.
+                If isReturned Then
                 dgvReturn.Rows.Add(New Object() {False, _
                                                 "", _
                                                 objInhouse.itemid, _
@@ -540,6 +541,7 @@ Public Class FrmCirInhouse
                                                  CDate(BelsaVik.Dates.DateTime.to_ShortDate( _
                                                             objInhouse.returndate)).ToString("dd MMM yyyy", Threading.Thread.CurrentThread.CurrentUICulture), _
                                                 dt.Rows(0)("BibID").ToString()})
+                End If
             Else
                 ' An unmatched scan also clears the patron and every grid, including the returns
                 ' listed so far.
@@ -594,6 +596,7 @@ Public Class FrmCirInhouse
 
                 ' The date shown is today's date on this machine, while the stored record uses
                 ' server time.
+                If TransacStatInhouse(objInhouse) Then
                 dgvStatBorrow.Rows.Add(New Object() {False, _
                                                      "", _
                                                      dt.Rows(0)("itemid").ToString, _
@@ -604,7 +607,7 @@ Public Class FrmCirInhouse
                                                       dt.Rows(0)("CollectionName").ToString & " )", _
                                                      Now.Date.ToString("dd MMM yyyy", Threading.Thread.CurrentThread.CurrentUICulture), _
                                                      dt.Rows(0)("BibID").ToString()})
-                TransacStatInhouse(objInhouse)
+                End If
             Else
                 MessageBox.Show(getMessage("ไม่พบข้อมูลทรัพยากรที่ระบุ"), _
                                 "", MessageBoxButtons.OK, MessageBoxIcon.Information)
