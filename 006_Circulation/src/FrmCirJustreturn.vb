@@ -12,6 +12,7 @@ Public Class FrmCirJustreturn
     Private strSQL As String
     Private Const FormID As String = "54"
     Private ProcType As Integer
+    Private updateFailed As Boolean
 #End Region
 
     Enum processType
@@ -141,7 +142,8 @@ Public Class FrmCirJustreturn
             Dim slip As New PrintSlip(PrintSlip.eReportName.HoldSlip, dt)
             slip.Print()
         Catch ex As Exception
-
+            Message = String.Format("{0}.{1}.{2}.{3}", "03", FormID, Process, "1").ToString & vbCrLf & ex.Message
+            MessageBox.Show(Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 
@@ -150,6 +152,7 @@ Public Class FrmCirJustreturn
         Dim Message As String
         Dim Process As String = "4"
         Dim status As String = "1,6"
+        updateFailed = False
         Try
             strSQL = "update lib_item set itemstatusid = :itemstatusid , CurrentLocationID = :locationid "
             ' Only items whose status is 1 or 6 are set to 1 and moved to this branch. Any other
@@ -157,13 +160,14 @@ Public Class FrmCirJustreturn
             strSQL &= " where itemid = :itemid and itemstatusid in (1,6)"
             dbExec.Execute(strSQL, New SQLParam(":itemstatusid", "1"), New SQLParam(":locationid", LibConfig.LocationID), New SQLParam(":itemid", itemid))
             If dbExec.GetError <> "" Then
+                updateFailed = True
                 Message = String.Format("{0}.{1}.{2}.{3}", "03", FormID, Process, "1").ToString & vbCrLf & dbExec.GetError
                 MessageBox.Show(Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If
 
         Catch ex As Exception
-
+            updateFailed = True
         End Try
     End Sub
 
@@ -205,8 +209,8 @@ Public Class FrmCirJustreturn
                         GoTo afterProcess
                     Else
                         Dim db As New DbExecute
-                        strSQL = " select flag from lib_cirwaitonshelf where itemid =:itemid "
-                        Dim flag As String = db.GetResult(strSQL, New SQLParam(":itemid", itemid))
+                        strSQL = " select flag from lib_cirwaitonshelf where itemid =:itemid and locationid =:locationid "
+                        Dim flag As String = db.GetResult(strSQL, New SQLParam(":itemid", itemid), New SQLParam(":locationid", LibConfig.LocationID))
                         ' Flags 0 to 3 match the labels built in getdata. Flags 0 and 3 both
                         ' reshelve the item, 1 offers a hold slip, and 2 only shows its label. Any
                         ' other or empty flag changes nothing here, yet the row is still deleted
@@ -214,6 +218,7 @@ Public Class FrmCirJustreturn
                         Select Case flag
                             Case "0"
                                 updateItem(itemid)
+                                If updateFailed Then Exit Sub
                                 lblstatus.Text = "ทรัพยากรขึ้นชั้น"
                             Case "1"
                                 lblstatus.Text = "เปลี่ยนคิวจอง"
@@ -224,6 +229,7 @@ Public Class FrmCirJustreturn
                                 lblstatus.Text = "ทรัพยากรรอการจัดส่ง"
                             Case "3"
                                 updateItem(itemid)
+                                If updateFailed Then Exit Sub
                                 lblstatus.Text = "ทรัพยากรขึ้นชั้น"
                             Case Else
                         End Select
