@@ -85,6 +85,7 @@ Partial Public Class FrmCirLostItem
             txtPatroncode.Select()
         End If
 
+        RemoveHandler cboPaymenttype.SelectedIndexChanged, AddressOf cboPaymenttype_SelectedIndexChanged
         loadPaymenttype()
         ' The handler is attached only after loadPaymenttype has filled the list, so filling it
         ' does not enable or clear txtrefdoc.
