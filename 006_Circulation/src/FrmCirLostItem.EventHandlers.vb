@@ -134,6 +134,9 @@ Partial Public Class FrmCirLostItem
                 End If
                 objUcPatron.setPatron(objPatron)
                 objUcPatron.Refresh()
+                If objPatron.ISExpired Then
+                    Return False
+                End If
             Else
                 Call btnClear_Click(Nothing, New EventArgs)
                 objPatron = Nothing
@@ -346,9 +349,14 @@ Partial Public Class FrmCirLostItem
         If e.KeyCode = Keys.Enter Then
             Processlost.lostfee = lbfee.Text
 
-            ' Enter in the fee box always totals and saves as a replacement-cost payment,
-            ' whichever option is selected.
-            lbFineSum.Text = (Processlost.ItemFine + Processlost.lostfee + (Processlost.ItemPrice * Processlost.multiply)).ToString("N2")
+            ' Enter in the fee box totals and saves by the selected option.
+            If rbtBuy.Checked = True Then
+                lbFineSum.Text = (Processlost.ItemFine + Processlost.lostfee).ToString("N2")
+            ElseIf rbtFound.Checked = True Then
+                lbFineSum.Text = (Processlost.ItemFine).ToString("N2")
+            Else
+                lbFineSum.Text = (Processlost.ItemFine + Processlost.lostfee + (Processlost.ItemPrice * Processlost.multiply)).ToString("N2")
+            End If
             If objPatron Is Nothing OrElse objPatron.rPatronid = "" Then
                 MessageBox.Show(getMessage("กรุณาระบุรหัสสมาชิก"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
@@ -363,7 +371,13 @@ Partial Public Class FrmCirLostItem
             Dim resultLacq As Boolean
             If (MessageBox.Show(getMessage("ต้องการจ่ายค่าปรับ ใช่หรือไม่?"), "", MessageBoxButtons.YesNo, MessageBoxIcon.Question)) = Windows.Forms.DialogResult.Yes Then
                 'Rule write data here
-                resultLacq = Savepay_LibAcq()
+                If rbtBuy.Checked = True Then
+                    resultLacq = Savepay_buy()
+                ElseIf rbtFound.Checked = True Then
+                    resultLacq = SaveFound()
+                Else
+                    resultLacq = Savepay_LibAcq()
+                End If
             End If
         End If
     End Sub
@@ -640,6 +654,10 @@ Partial Public Class FrmCirLostItem
                             ' shows the amount stored after top-up.
                             objPatron.CurrentDeposit = CirPatron.GetCurrentDeposit(objPatron.rPatronid)
                             objUcPatron.lblcurrentDeposit.Text = objPatron.CurrentDeposit.ToString
+                            If objPatron.CurrentDeposit < payFineNum Then
+                                MessageBox.Show(getMessage("โปรดเติมเงินประกัน"))
+                                Return False
+                            End If
                         Else
                             MessageBox.Show(getMessage("โปรดเติมเงินประกัน"))
                             Return False
@@ -690,6 +708,7 @@ Partial Public Class FrmCirLostItem
         End If
 
         ' Zeroing the price in Processlost keeps the replacement cost out of this payment.
+        Dim _price = Processlost.ItemPrice
         Processlost.ItemPrice = 0
         Processlost.lostfee = lbfee.Text
 
@@ -704,7 +723,12 @@ Partial Public Class FrmCirLostItem
                     If (objPatron.CurrentDeposit < payFineNum) Then
                         If MessageBox.Show(getMessage("เงินประกันคงเหลือต่ำกว่าเงินค่าปรับค้างจ่าย ต้องการเติมเงินประกันหรือไม่?"), "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                             CirItfPatron.LoadPatronDeposit(objPatron.rPatronid)
-                            objUcPatron.lblcurrentDeposit.Text = CirPatron.GetCurrentDeposit(objPatron.rPatronid).ToString
+                            objPatron.CurrentDeposit = CirPatron.GetCurrentDeposit(objPatron.rPatronid)
+                            objUcPatron.lblcurrentDeposit.Text = objPatron.CurrentDeposit.ToString
+                            If objPatron.CurrentDeposit < payFineNum Then
+                                MessageBox.Show(getMessage("โปรดเติมเงินประกัน"))
+                                Return False
+                            End If
                         Else
                             MessageBox.Show(getMessage("โปรดเติมเงินประกัน"))
                             Return False
@@ -731,6 +755,8 @@ Partial Public Class FrmCirLostItem
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", formid, 2, "1") & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Processlost.ItemPrice = _price
         End Try
         Return Result
     End Function
