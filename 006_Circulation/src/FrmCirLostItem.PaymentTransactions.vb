@@ -80,11 +80,10 @@ Partial Public Class FrmCirLostItem
         Try
             CirUtil.Lastaction(objPatron.rPatronid, CirUtil.Ciraction.Lost)
 
-            ' The block is cleared before TransacOtherpay runs, so it stays cleared even when that
-            ' call returns False.
-            objPatron.DeletePatronBlock(4)
+            ' The block is cleared only after TransacOtherpay succeeds.
             result = TransacOtherpay()
             If result Then
+                objPatron.DeletePatronBlock(4)
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", formid, 4, "1") + vbNewLine + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Hand)
@@ -414,6 +413,7 @@ Partial Public Class FrmCirLostItem
                     tn.Commit()
 
                 Catch ex As Exception
+                    tn.Rollback()
                     MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", formid, 6, "1") + vbNewLine + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     result = False
                 Finally
@@ -504,9 +504,10 @@ Partial Public Class FrmCirLostItem
                     strSQL &= " ,invoiceid = :invoiceid "
                     strSQL &= " ,cirtransactypeid = :cirtransactypeid "
                     strSQL &= " ,transacofficer = :transacofficer "
-                    ' With no invoiceid condition, this update rewrites every lib_cirtransac row
-                    ' for the cirid, including rows already invoiced.
+                    ' Only rows for the cirid that have no invoice yet are rewritten; rows
+                    ' already invoiced keep their own invoice.
                     strSQL &= " where cirid = :cirid"
+                    strSQL &= " and invoiceid is null"
 
                     cm.Parameters.Clear()
 
