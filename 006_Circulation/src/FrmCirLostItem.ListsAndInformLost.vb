@@ -366,13 +366,13 @@ Partial Public Class FrmCirLostItem
             lostDetail.ItemFine = Fine.CalFine(c, p, True)
             lbFineLost.Text = lostDetail.ItemFine.ToString("N2")
 
-            ' Only the values "0" and "1" are priced through readbookprice. Every other value
-            ' takes the price of objItem.
+            ' An empty value takes the price of objItem. Every other value is priced through
+            ' readbookprice for that item id.
             Select Case lostDetail.itemidPriceItem
-                Case "0", "1"
-                    lostDetail.ItemPrice = readbookprice(lostDetail.itemidPriceItem)
-                Case Else 'Hold, "", ItemidMain
+                Case ""
                     lostDetail.ItemPrice = objItem.itemPrice
+                Case Else 'Hold, ItemidMain, lost companion
+                    lostDetail.ItemPrice = readbookprice(lostDetail.itemidPriceItem)
             End Select
 
             'เปิดเช็คราคา
@@ -433,13 +433,12 @@ Partial Public Class FrmCirLostItem
                 Return False
             End If
 
-            ' The last action and the patron block both run before TransacAddLost and are not
-            ' reversed here if it returns False.
-            CirUtil.Lastaction(objPatron.rPatronid, CirUtil.Ciraction.Lost)
-            objPatron.PatronBlock(4) 'ระงับผู้ใช้จนกว่าทรัพยากรจะคืนและชำระเงิน
+            ' The last action and the patron block run only after TransacAddLost succeeds.
             success = TransacAddLost(currentLost)
 
             If success Then
+                CirUtil.Lastaction(objPatron.rPatronid, CirUtil.Ciraction.Lost)
+                objPatron.PatronBlock(4) 'ระงับผู้ใช้จนกว่าทรัพยากรจะคืนและชำระเงิน
                 If MessageBox.Show(getMessage("บันทึกข้อมูลสำเร็จ ต้องการพิมพ์ใบแจ้งหายหรือไม่"), "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     ' The notice is built from cirid only after a successful save and a Yes
                     ' answer. The form opens without blocking this screen.
