@@ -258,13 +258,13 @@ Partial Public Class FrmCirLostItem
                 Processlost.itemidPriceItem = ""
             End If
             Dim collectionid As String
-            ' Only the values "0" and "1" take the collection from the price item. Everything else
-            ' uses this item's own collection, as does a collection of "0".
+            ' A linked price item supplies the collection. With no price item this item's own
+            ' collection is used, as it is for a collection of "0".
             Select Case Processlost.itemidPriceItem
-                Case "0", "1"
-                    collectionid = CirItem.getitemcollection(Processlost.itemidPriceItem)
-                Case Else
+                Case ""
                     collectionid = objItem.collectionID
+                Case Else
+                    collectionid = CirItem.getitemcollection(Processlost.itemidPriceItem)
             End Select
             If collectionid = "0" Then collectionid = objItem.collectionID
             ' Fee and multiplier come from the collection. A missing row or an empty column counts
@@ -449,6 +449,7 @@ Partial Public Class FrmCirLostItem
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", formid, 19, "2") & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
+        If dt Is Nothing OrElse dt.Rows.Count = 0 Then Return Nothing
         Return dt.Rows(0)
     End Function
 
