@@ -116,8 +116,8 @@ Partial Public Class FrmCirLostItem
                     strSQL &= " ,vtcid = :vtcid "
                     strSQL &= " ,note = :note "
                     strSQL &= " where cirid = :cirid "
-                    ' Only a report that is still open is closed. If no row matches, no error is
-                    ' raised and the later steps still run.
+                    ' Only a report that is still open is closed. If no row matches, the whole
+                    ' transaction is rolled back.
                     strSQL &= " and closedate is null"
                     With comm
                         ' The same command object is reused, so parameters are cleared first.
@@ -135,7 +135,9 @@ Partial Public Class FrmCirLostItem
                         .Parameters.Add(":note", Processlost.Note)
                         .Parameters.Add(":cirid", Processlost.cirid)
                         .CommandText = strSQL
-                        .ExecuteNonQuery()
+                        If .ExecuteNonQuery() = 0 Then
+                            Throw New InvalidOperationException("lib_cirinformlost " & Processlost.cirid & " is already closed")
+                        End If
                     End With
 
                     strSQL = "update lib_circulation set "
