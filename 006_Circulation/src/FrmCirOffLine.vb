@@ -181,9 +181,9 @@ Public Class FrmCirOffLine
     Private Sub txtPatronID_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPatronID.KeyDown
         If txtPatronID.Text.Trim <> "" Then
             If e.KeyCode = Keys.Enter Then
-                tslMemID.Text = txtPatronID.Text
+                tslMemID.Text = txtPatronID.Text.Trim
                 ToolStripLabel1.Visible = True : tslMemID.Visible = True
-                getBorrowList(txtPatronID.Text)
+                getBorrowList(txtPatronID.Text.Trim)
                 txtBarcode.Text = "" : txtBarcode.Select()
             End If
         Else
