@@ -227,17 +227,20 @@ Public Class FrmCirOffLineImport
 
                     Else
                         If rbtNewduedate.Checked = True Then
-                            ' This path starts from the checkout date at midnight and always
-                            ' counts days. For example, a period of 14 gives the checkout date
-                            ' plus 14 days at midnight before the holiday check.
+                            ' Daily periods start from the checkout date at midnight. For example,
+                            ' a period of 14 gives the checkout date plus 14 days at midnight
+                            ' before the holiday check. Hourly periods start from the checkout time.
                             Dim newdt As Date = CDate(to_ShortDate(cirdate))
-                            If t.cirperiod = 0 Then
+                            Dim i As Integer = t.cirperiod
+                            If itm.cirPeriodFlag = "1" Then i = itm.ItemCirPeriod()
+                            If i = 0 Then
                                 MessageBox.Show("ไม่พบกฏจำนวนวันให้ยืม ระบบจะใช้วันกำหนดส่งตามระบบ Offline")
                                 newduedate = duedatetmp
                                 duedatetime = ""
 
                             Else
-                                Dim duedate As Date = newdt.AddDays(t.cirperiod)
+                                Dim duedate As Date = newdt.AddDays(i)
+                                If t.cirperiodtype = 1 Then duedate = getDueHour(i, Date.ParseExact(cirdate & " " & cirtime, "yyyyMMdd HHmmss", System.Globalization.CultureInfo.CurrentCulture))
                                 Dim hld As New Holiday(itm.locationID)
                                 duedate = hld.CirCheckHoliday(duedate)
                                 If t.Defaultduedate <> "" And t.Defaultduedate <> "0" And t.Defaultduedate <> "-" Then
@@ -273,7 +276,7 @@ Public Class FrmCirOffLineImport
                             Dim borsess As sCheckout = readCirData(dtcur.Rows(0)("cirid").ToString, True)
                             Dim patbo As New CirPatron(borsess.userid, False)
                             Dim finepo As New FinePolicy(patbo.PatrontypeID, itm.locationID, itm.itemclassID)
-                            If dtcur.Rows(0)("duedate").ToString > Todate Then
+                            If dtcur.Rows(0)("duedate").ToString < Todate Then
                                 borsess.itemfine = Fine.CalFine(borsess, finepo, True)
                             End If
                             borsess.returndate = itemRow.Cells("colCheckoutdate").Value.ToString
@@ -338,13 +341,15 @@ Public Class FrmCirOffLineImport
             lblcountSuccess.Text = sSuccess.ToString("n0")
             lblCountFail.Text = sErr.ToString("n0")
             dgvBorrow.Rows.Clear()
-            If File.Exists(cirFailedFilePath) Then
-                My.Computer.FileSystem.DeleteFile(cirFailedFilePath)
-            End If
+            If File.Exists(cirFilePath) Then
+                If File.Exists(cirFailedFilePath) Then
+                    My.Computer.FileSystem.DeleteFile(cirFailedFilePath)
+                End If
             ' Each successfully imported row was already removed from Borrow.xml by delBorrow, so
             ' the file renamed here holds only the rows that failed. The old failed file is
             ' deleted first because RenameFile throws when the target name already exists.
-            My.Computer.FileSystem.RenameFile(cirFilePath, "CirOfflineImpFailed.xml")
+                My.Computer.FileSystem.RenameFile(cirFilePath, "CirOfflineImpFailed.xml")
+            End If
 
             If dgvImportresult.RowCount > 0 Then tsbSaveImportResult.Enabled = True
             If sErr > 0 Then tsbreload.Enabled = True
@@ -370,9 +375,8 @@ Public Class FrmCirOffLineImport
         Dim lctp As LocationPolicy.sLocationOpenHour = LocationPolicy.getLocationPolicy(BelsaVik.Library.LibConfig.LocationID, CirMod.dayofweek)
         Dim dtlct As Date = Date.ParseExact(datecheckout.ToString("yyyyMMdd") & " " & lctp.TimeClose, "yyyyMMdd HHmmss", System.Globalization.CultureInfo.CurrentCulture)
 
-        ' DateDiff by hour drops partial hours, so a due time less than one hour past closing is
-        ' left as is.
-        Dim hourDiff As Long = DateDiff(DateInterval.Hour, dtlct, duedate)
+        ' DateDiff by second, so any due time past closing is clamped.
+        Dim hourDiff As Long = DateDiff(DateInterval.Second, dtlct, duedate)
         If hourDiff > 0 Then
             duedate = dtlct 'ถ้าเลยเวลา close จะใช้เวลา close แทน
         End If
@@ -503,8 +507,10 @@ Public Class FrmCirOffLineImport
                     Dim setChar As New FrmCirSetCharExp()
 
                     If setChar.ShowDialog = Windows.Forms.DialogResult.OK Then
-                        ' Cancelling this dialog leaves DelimitChar as it was before.
+                        ' Cancelling this dialog stops the export.
                         DelimitChar = setChar.DelimitChar
+                    Else
+                        Return False
                     End If
 
 
