@@ -57,7 +57,12 @@ Partial Public Class FrmCirPatronPay
             btnExcept.Enabled = False
         End If
 
+        Dim oldControls(gbxPatron.Controls.Count - 1) As Control
+        gbxPatron.Controls.CopyTo(oldControls, 0)
         gbxPatron.Controls.Clear()
+        For Each oldControl As Control In oldControls
+            oldControl.Dispose()
+        Next
         objUcPatron = New UscPatron
         gbxPatron.Controls.Add(objUcPatron)
         objUcPatron.Dock = DockStyle.Fill
@@ -90,6 +95,7 @@ Partial Public Class FrmCirPatronPay
             txtPatroncode.Select()
         End If
 
+        RemoveHandler cboPaymenttype.SelectedIndexChanged, AddressOf cboPaymenttype_SelectedIndexChanged
         loadPaymenttype()
         ' The handler is attached only after loadPaymenttype has set DataSource and SelectedValue,
         ' so loading the list does not run it. loadPaymenttype disables txtrefdoc itself for the
