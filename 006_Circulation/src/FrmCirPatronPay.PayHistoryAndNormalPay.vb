@@ -348,7 +348,7 @@ Partial Public Class FrmCirPatronPay
                 Next
                 ' The amount may exceed neither the total in txtrfine nor the sum of the listed
                 ' fines.
-                If CDbl(txtrfine.Text) < CDbl(txtamountPay.Text) Then
+                If txtamountPay.Text = "" OrElse CDbl(txtrfine.Text) < CDbl(txtamountPay.Text) Then
                     MessageBox.Show(getMessage("โปรดระบุจำนวนเงินให้ถูกต้อง"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     txtamountPay.Focus()
                     txtamountPay.Select()
@@ -378,6 +378,7 @@ Partial Public Class FrmCirPatronPay
                         objPatron.CurrentDeposit = CirPatron.GetCurrentDeposit(objPatron.rPatronid)
                         objUcPatron.lblcurrentDeposit.Text = objPatron.CurrentDeposit.ToString
                     Else
+                        btnNormalPay.Enabled = True
                         Exit Sub
                     End If
                 End If
@@ -395,6 +396,7 @@ Partial Public Class FrmCirPatronPay
                 ' recorded under it, so one receipt covers the payment.
                 If Not Fine.GenInvoice(AddressOf Fine.GenInvoiceID, invid) Then
                     MessageBox.Show("ทำรายการไม่สำเร็จ โปรดทำรายการใหม่อีกครั้ง")
+                    btnNormalPay.Enabled = True
                     Exit Sub
                 End If
 
@@ -418,12 +420,12 @@ Partial Public Class FrmCirPatronPay
                     ' example, 70.00 against fines of 50, 30 and 20 pays 50 in full, then 20 of
                     ' the 30, and the loop stops before the third fine. If a Pay fails, the total
                     ' is not reduced, so that money moves on to the next fine.
-                    Dim totalfinepay As Double = CDbl(txtamountPay.Text)
-                    Dim itemfinepay As Double = 0
+                    Dim totalfinepay As Decimal = CDec(txtamountPay.Text)
+                    Dim itemfinepay As Decimal = 0
                     For Each fin As KeyValuePair(Of String, String) In Arrfinid
                         If totalfinepay = 0 Then Exit For
 
-                        itemfinepay = CDbl(fin.Value)
+                        itemfinepay = CDec(fin.Value)
                         If totalfinepay >= itemfinepay Then
                             With New Fine(CInt(fin.Key))
                                 bret = .Pay(invid, Fine.eTransactype.Pay, itemfinepay, cboPaymenttype.SelectedValue.ToString, txtrefdoc.Text.Trim, "")
@@ -468,6 +470,7 @@ Partial Public Class FrmCirPatronPay
             readFine()
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", FormID, 4, "1") & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            btnNormalPay.Enabled = True
         End Try
     End Sub
 
