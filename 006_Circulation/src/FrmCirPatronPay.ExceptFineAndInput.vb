@@ -73,6 +73,7 @@ Partial Public Class FrmCirPatronPay
                     End If
                 End If
             End While
+            reason = Mid(reason, 1, 200)
             Dim msg As String = getMessage("คุณต้องการยกเว้นค่าปรับใช่หรือไม่?")
             If MessageBox.Show(msg, "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 Dim invoice As String = ""
@@ -87,9 +88,10 @@ Partial Public Class FrmCirPatronPay
                 If rbtItemPay.Checked Then
                     For Each kw As KeyValuePair(Of String, String) In finelist
                         Dim payfine As New Fine(kw.Key)
-                        success = payfine.Pay(invoice, Fine.eTransactype.Except, kw.Value, "", "", reason)
+                        success = success And payfine.Pay(invoice, Fine.eTransactype.Except, kw.Value, "", "", reason)
                     Next
                 End If
+                If Not success Then MessageBox.Show("ทำรายการไม่สำเร็จ โปรดทำรายการใหม่อีกครั้ง")
             End If
             ' Runs whether staff answered Yes or No to the confirmation.
             CirUtil.Lastaction(Patronid, CirUtil.Ciraction.PayRFine)
@@ -97,6 +99,7 @@ Partial Public Class FrmCirPatronPay
             readFine()
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", FormID, 6, "1") & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            btnExcept.Enabled = True
         End Try
     End Sub
     Private Sub dgvFine_CellMouseDown(sender As System.Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgvFine.CellMouseDown
