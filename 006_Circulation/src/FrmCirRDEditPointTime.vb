@@ -54,11 +54,11 @@ Public Class FrmCirRDEditPointTime : Inherits _inheritForm
                 End If
             End If
             pointname = cbopoint.Text
+            Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", FormID, 1, "1") & vbNewLine & ex.Message)
         End Try
-        Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
     Private Sub dgvSenddate_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvSenddate.CellDoubleClick
@@ -116,7 +116,7 @@ Public Class FrmCirRDEditPointTime : Inherits _inheritForm
                 cbopoint.DataSource = dtpoint
                 cbopoint.ValueMember = "pointid"
                 cbopoint.DisplayMember = "pointname"
-                cbopoint.SelectedValue = If(pointid = "0", 0, CInt(pointid))
+                cbopoint.SelectedValue = If(pointid = "0" OrElse pointid = "", 0, CInt(pointid))
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", FormID, 2, "1") & vbNewLine & ex.Message)
