@@ -72,7 +72,8 @@ Public Class FrmCirRDProc
             Dim db As New DbExecute
             dtlocation = db.GetRows(sql)
             If db.GetError <> "" Then
-
+                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", formid, 1, "1") & vbCrLf & db.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
 
             If IsNothing(dtlocation) = False Then
@@ -196,6 +197,7 @@ Public Class FrmCirRDProc
     End Sub
 
     Private Sub dgvRequestList_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvRequestList.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         Try
             Me.Cursor = Cursors.WaitCursor
             ' DoEvents lets the wait cursor appear before the dialog is built.
@@ -296,12 +298,12 @@ Public Class FrmCirRDProc
     Private Sub dgvRequestList_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvRequestList.CellClick
         If IsNothing(dgvRequestList.CurrentRow) Then Exit Sub
         If dgvRequestList.CurrentRow.Index = -1 Then Exit Sub
-        If dgvRequestList.CurrentRow.Index = -1 Then Exit Sub
+        If e.RowIndex = -1 Then Exit Sub
         Try
             Me.Cursor = Cursors.WaitCursor
             Dim index As Integer = 3
 
-            Select Case dgvRequestList.CurrentCell.ColumnIndex
+            Select Case e.ColumnIndex
                 Case Coledit.Index
                     Dim fform As New FrmCirRDRequestInfo(dgvRequestList.CurrentRow.Cells("colrequestid").Value.ToString)
                     fform.WindowState = FormWindowState.Normal
