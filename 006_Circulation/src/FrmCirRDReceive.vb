@@ -241,6 +241,8 @@ Public Class FrmCirRDReceive
             reqdata.REQUESTID = _requestid
             r = Nothing
         Catch er As Exception
+            MessageBox.Show(er.Message)
+            Return False
 
         End Try
 
@@ -281,6 +283,8 @@ Public Class FrmCirRDReceive
                 ItemLst = (From r As DataRow In dtI Select r.Field(Of String)("itemid")).ToList
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Return False
 
         End Try
         Return True
