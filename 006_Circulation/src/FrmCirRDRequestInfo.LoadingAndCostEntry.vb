@@ -49,7 +49,7 @@ Partial Public Class FrmCirRDRequestInfo
                 txtrequestcode.Select()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         Finally
             Cursor = Cursors.Default
         End Try
@@ -189,20 +189,24 @@ Partial Public Class FrmCirRDRequestInfo
     End Sub
     Private Sub txtshippingcost_TextChanged(sender As Object, e As EventArgs)
         If txtshippingcost.Text <> "" Then
-            ' Both fields are parsed with CDbl, so a blank or non-numeric fee or cost throws here.
+            ' Both fields must parse as numbers before the total or the flag is updated.
             ' Example: fee 120 plus shipping 50 shows 170.00, and 1500 shows 1,500.00.
-            txttotalcost.Text = (CDbl(txtsumfee.Text) + CDbl(txtshippingcost.Text)).ToString("n2")
-            txtshippingcost.BackColor = SystemColors.Info
-            txttotalcost.BackColor = SystemColors.Info
-            If rd.ShippingCost <> CDbl(txtshippingcost.Text) Then
-                ' ChangeFlagRequest holds a single value. Shipping (4), tracking (9) and link (10)
-                ' overwrite each other, so the last edit decides it.
-                ChangeFlagRequest = 4
+            Dim fee As Double
+            Dim cost As Double
+            If Double.TryParse(txtsumfee.Text, fee) AndAlso Double.TryParse(txtshippingcost.Text, cost) Then
+                txttotalcost.Text = (fee + cost).ToString("n2")
+                txtshippingcost.BackColor = SystemColors.Info
+                txttotalcost.BackColor = SystemColors.Info
+                If rd.ShippingCost <> cost Then
+                    ' ChangeFlagRequest holds a single value. Shipping (4), tracking (9) and link (10)
+                    ' overwrite each other, so the last edit decides it.
+                    ChangeFlagRequest = 4
+                End If
             End If
 
         End If
     End Sub
-    Private Sub txttracking_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtshippingcost.KeyUp
+    Private Sub txttracking_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txttracking.KeyUp
         If e.KeyCode = Keys.Enter Then
             txttracking.Text = VB.Replace(txttracking.Text.Trim, "-", "")
             If txttracking.Text <> "" And rd.Trackingcode <> txttracking.Text Then
@@ -226,9 +230,9 @@ Partial Public Class FrmCirRDRequestInfo
 
 
         If e.KeyCode = Keys.Enter Then
-            ' On Enter the link is trimmed and every dash is removed before it is compared with
+            ' On Enter the link is trimmed before it is compared with
             ' the stored link. Assigning Text also raises TextChanged.
-            txtFilesend.Text = VB.Replace(txtFilesend.Text.Trim, "-", "")
+            txtFilesend.Text = txtFilesend.Text.Trim
             If txtFilesend.Text <> "" And rd.DownloadLink <> txtFilesend.Text Then
                 txtFilesend.BackColor = SystemColors.Info
                 ChangeFlagRequest = 10
