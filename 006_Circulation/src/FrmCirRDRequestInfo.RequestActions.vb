@@ -18,7 +18,7 @@ Partial Public Class FrmCirRDRequestInfo
         ElseIf CDbl(If(txttotalcost.Text = "", 0, CDbl(txttotalcost.Text))) > 0 AndAlso CDbl(valuedebt) = 0 Then
             lbPaymentstatus.Text = "ชำระแล้ว"
         Else
-            lbPaymentstatus.Text = $"ชำระไว้เกิน {valuedebt} บาท"
+            lbPaymentstatus.Text = $"ชำระไว้เกิน {-CDbl(valuedebt):n2} บาท"
         End If
     End Sub
     Private Sub dgvReqItem_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvReqItem.CellClick
@@ -65,6 +65,8 @@ Partial Public Class FrmCirRDRequestInfo
                     ChangeFlagItem = 2
                 ElseIf dgvReqItem.CurrentCell.ColumnIndex = colitemid.Index Then
                     Dim itemid As String = dgvReqItem.CurrentRow.Cells("colitemid").Value.ToString
+                    staspageformat = dgvReqItem.CurrentRow.Cells("Colpage").Value.ToString
+                    changecalvalue = If(dgvReqItem.CurrentRow.Cells("ColCopynum").Value.Equals(""), 1, dgvReqItem.CurrentRow.Cells("ColCopynum").Value)
                     If dgvReqItem.CurrentRow.Cells("colchangeflag").Value.ToString = "" Then
                         ChangeFlagItem = 2
                     End If
@@ -80,9 +82,10 @@ Partial Public Class FrmCirRDRequestInfo
                     ' counts as 1.
                     Dim totalfeeitem As Double = feeitem * changecalvalue
                     dgvReqItem.CurrentRow.Cells("ColTotalFee").Value = totalfeeitem.ToString("n2")
-                    ' The sum runs over every row's ColTotalFee, including the one just updated.
+                    ' The sum runs over every non-rejected row's ColTotalFee, including the one just updated.
                     ' For example, 7.50 + 10.00 plus 50.00 shipping gives a total cost of 67.50.
                     Dim SumFee As Double = (From c In dgvReqItem.Rows.Cast(Of Windows.Forms.DataGridViewRow)
+                                            Where Convert.ToString(c.Cells("ColChangeflag").Value) <> "3"
                                             Select Convert.ToDouble(c.Cells("ColTotalFee").Value)).Sum
                     dgvReqItem.CurrentRow.Cells("ColTotalFee").Value = totalfeeitem.ToString("n2")
                     dgvReqItem.CurrentRow.Cells("ColChangeflag").Value = ChangeFlagItem.ToString
@@ -114,11 +117,11 @@ Partial Public Class FrmCirRDRequestInfo
             ' back.
             If rqcurrentprocess <> 1 Then dgvReqItem.ReadOnly = True
             ' Cells of rows with colddreqtypeid "1" cannot be edited.
-            If dgvReqItem.CurrentRow.Cells("colddreqtypeid").Value.ToString = "1" Then
-                dgvReqItem.CurrentCell.ReadOnly = True
+            If dgvReqItem.Rows(e.RowIndex).Cells("colddreqtypeid").Value.ToString = "1" Then
+                dgvReqItem.Rows(e.RowIndex).Cells(e.ColumnIndex).ReadOnly = True
             End If
 
-            cellvalue = dgvReqItem.CurrentCell.Value.ToString
+            cellvalue = dgvReqItem.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString
         Catch ex As Exception
         End Try
     End Sub
@@ -237,6 +240,7 @@ Partial Public Class FrmCirRDRequestInfo
                 dgvReqItem.CurrentRow.Cells("ColChangeflag").Value = ChangeFlagItem.ToString
                 dgvReqItem.CurrentRow.DefaultCellStyle.ForeColor = Color.Gray
                 Dim sumfeeaftereject As Double = (From c In dgvReqItem.Rows.Cast(Of Windows.Forms.DataGridViewRow)
+                                                  Where c.Index = dgvReqItem.CurrentRow.Index OrElse Convert.ToString(c.Cells("ColChangeflag").Value) <> "3"
                                                   Select Convert.ToDouble(c.Cells("ColTotalFee").Value)).Sum
                 Dim countitemvalid As Double = (From c In dgvReqItem.Rows.Cast(Of Windows.Forms.DataGridViewRow)
                                                 Select Convert.ToDouble(c.Cells("ColTotalFee").Value)).Count
@@ -287,6 +291,7 @@ Partial Public Class FrmCirRDRequestInfo
             ToolStripSeparator2.Visible = False
             ' HitTest returns -1 for the header and for empty space below the rows.
             If hti.RowIndex > -1 And hti.RowIndex <= dgvReqItem.Rows.Count - 1 Then
+                dgvReqItem.CurrentCell = dgvReqItem.Rows(hti.RowIndex).Cells(hti.ColumnIndex)
                 cmditem.Visible = True
                 cmdAccept.Visible = True
                 cmdreject.Visible = True
@@ -370,6 +375,7 @@ Partial Public Class FrmCirRDRequestInfo
                     objUcPatron.setPatron(objpatron)
                     objUcPatron.Refresh()
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
                 ' Each section has its own Try, so a failure in one still lets the later ones run.
                 Try
@@ -444,6 +450,7 @@ Partial Public Class FrmCirRDRequestInfo
 
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
