@@ -416,7 +416,8 @@ Partial Public Class FrmCirRDRequestInfo
                 If rd.GetError = "incorrecttotal" Then
                     Dim blnret2 As Boolean = SaveRequest()
                     If blnret2 Then
-                        If Not rd.SavePay(objndd) Then
+                        blnret = rd.SavePay(objndd)
+                        If Not blnret Then
                             MessageBox.Show(rd.GetError)
                         End If
                     Else
