@@ -98,7 +98,7 @@ Partial Public Class FrmCirRDRequestInfo
                 Dim filename As String
 
                 Dim src As Image = Bitmap.FromFile(openFileDialog.FileName)
-                Dim dest As Image = ResizePatronImage(Bitmap.FromFile(openFileDialog.FileName))
+                Dim dest As Image = ResizePatronImage(src)
 
                 Dim fi As New FileInfo(openFileDialog.FileName)
                 ' Every upload reuses the same tmp file in the current directory, overwriting the
@@ -106,6 +106,8 @@ Partial Public Class FrmCirRDRequestInfo
                 filename = Directory.GetCurrentDirectory() & "\tmp" & fi.Extension
 
                 dest.Save(filename)
+                If dest IsNot src Then dest.Dispose()
+                src.Dispose()
 
                 Dim picname As String = requestid & New FileInfo(filename).Extension
 
@@ -121,7 +123,7 @@ Partial Public Class FrmCirRDRequestInfo
 
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -205,8 +207,8 @@ Partial Public Class FrmCirRDRequestInfo
     End Sub
 
     Private Sub BWPBMember_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
-        ' Result is Nothing both after a cancel and after a failed download.
-        If e.Result IsNot Nothing Then   ' if Result is not Nothing then  
+        ' A cancel and a failed download both give the placeholder.
+        If Not e.Cancelled AndAlso e.Result IsNot Nothing Then   ' if Result is not Nothing then  
             payImg = Image.FromStream(e.Result)  'create an Image object from it 
         Else
             payImg = My.Resources.no_image
