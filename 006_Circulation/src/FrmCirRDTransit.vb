@@ -290,7 +290,12 @@ Public Class FrmCirRDTransit
                 reqdata.REQUESTID = _requestid
             End With
         Catch ex As Exception
-
+            rqcurrentprocess = 0
+            reqdata = New NDDRequestData()
+            pnlRequestitem.Visible = False
+            txtbarcode.Enabled = False
+            lbresult.Text = ex.Message
+            Return False
         End Try
 
         ' Only process 4 opens the scan panel; every other process hides it and shows the reason.
