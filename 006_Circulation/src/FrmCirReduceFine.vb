@@ -60,7 +60,7 @@ Public Class FrmCirReduceFine
             MessageBox.Show(getMessage("กรุณาระบุจำนวนเงินที่ต้องการลดหย่อนให้ถูกต้อง" & vbCrLf & "ลดหย่อนได้เป็นจำนวนเงินตั้งแต่ 1 บาทขึ้นไป"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             txtReduce.Select()
             Exit Sub
-        ElseIf CDbl(txtReduce.Text) > CDbl(txtItemFine.Text) Then
+        ElseIf CDbl(txtReduce.Text) > ifine Then
             MessageBox.Show(getMessage("จำนวนเงินที่ลดหย่อนมากกว่าค่าปรับเดิม " & vbCrLf & "กรุณาระบุจำนวนเงินที่ต้องการลดหย่อนให้ถูกต้อง" & vbCrLf & "ลดหย่อนได้เป็นจำนวนเงินตั้งแต่ 1 บาทขึ้นไป"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             txtReduce.Select()
             Exit Sub
@@ -88,7 +88,7 @@ Public Class FrmCirReduceFine
                 Dim reduceitem As Double = 0
                 ' Fine 150 minus reduction 20 shows "130.00". Non-numeric input leaves the
                 ' previous result in place.
-                reduceitem = CDbl(txtItemFine.Text) - CDbl(txtReduce.Text)
+                reduceitem = ifine - CDbl(txtReduce.Text)
                 txtamount.Text = reduceitem.ToString("N2")
             End If
         End If
