@@ -97,6 +97,7 @@ Public Class FrmCirReduceLot
                         MessageBox.Show(getMessage("จำนวนเงินที่ลดหย่อนมากกว่าค่าปรับเดิม " & ControlChars.NewLine & _
                                                    "กรุณาระบุจำนวนเงินที่ต้องการลดหย่อนให้ถูกต้อง" & ControlChars.NewLine & _
                                                    "ลดหย่อนได้เป็นจำนวนเงินตั้งแต่ 1 บาทขึ้นไป"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        row.Cells("Colreduce").Value = ""
                         row.Cells("Colreduce").Style.ForeColor = Drawing.Color.Red
                         Exit Sub
                     End If
@@ -148,6 +149,7 @@ Public Class FrmCirReduceLot
             ' Results are set before this, so the caller can read them once ShowDialog returns.
             DialogResult = Windows.Forms.DialogResult.OK
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
