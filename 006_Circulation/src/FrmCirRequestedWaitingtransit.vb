@@ -162,10 +162,11 @@ Public Class FrmCirRequestedWaitingtransit : Inherits BelsaVik._inheritForm : Im
                     If MessageBox.Show(getMessage("ทรัพยากรรอผู้ใช้มารับ ต้องการส่งกลับหรือไม่ ?"), "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                         Dim reqid As String = RequestItem.ISRequestExpired(itemid)
                         ' Only an expired request can be sent back. When DelExpired fails, a
-                        ' message is shown and processing still goes on to the send step below.
+                        ' message is shown and the send step below is skipped.
                         If reqid <> "" Then ' request expire
                             If Not RequestItem.DelExpired(item, reqid) Then
                                 MessageBox.Show(getMessage("ทำการส่งกลับไม่สำเร็จ โปรดทำรายการใหม่อีกครั้ง"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                Exit Sub
                             End If
                         Else
                             MessageBox.Show(getMessage("ทรัพยากรอยู่ระหว่างรอผู้ขอยืมมารับ ไม่สามารถส่งกลับได้"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -219,6 +220,7 @@ Public Class FrmCirRequestedWaitingtransit : Inherits BelsaVik._inheritForm : Im
                     TabControl2.SelectedTab = tpSent
                 End If
             Catch ex As Exception
+                MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Finally
                 Me.Cursor = Cursors.Default
             End Try
@@ -274,6 +276,7 @@ Public Class FrmCirRequestedWaitingtransit : Inherits BelsaVik._inheritForm : Im
             ' so those labels must be filled first.
             dgvIntransit.Rows.Add(New Object() {False, "", item.itemid, item.Barcode, item.Callno, item.title, item.itemclassName, lblitemstatus.Text, lbltransitTolocation.Text, My.Resources.Resources.GridDelete16, reqid, lblpatronrequest.Text, lblrequestdate.Text, ""})
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -442,6 +445,9 @@ Public Class FrmCirRequestedWaitingtransit : Inherits BelsaVik._inheritForm : Im
                 dgvRequestforLoan.Rows.Add(New Object() {False, "", StImg, dt.Item("itemid").ToString(), dt.Item("barcode").ToString(), dt.Item("callno").ToString(), dt.Item("Title").ToString(), dt.Item("itemclassname").ToString() & "(" & dt.Item("collectionname").ToString() & ")",
                                                          dt.Item("itemstatusname").ToString(), dt.Item("LOCATIONNAME").ToString(), patronname, requestdate, requesttime, StCancelImg, reqid, dt.Item("rtype").ToString()})
             Next
+        End If
+        If cbodatatype.ComboBox.SelectedIndex > 0 Then
+            cbodatatype_SelectedIndexChanged(cbodatatype, EventArgs.Empty)
         End If
         ' RowCount includes rows hidden by the type or barcode filter.
         TabPage1.Text = getMessage("ทรัพยากรรอจัดส่ง ({0})", dgvRequestforLoan.RowCount)
