@@ -100,7 +100,6 @@ Partial Public Class FrmCirReturn
                             Case Else
                                 profile.txtPriority.Text = ""
                         End Select
-                        profile.txtPriority.Text = .Item("Priority").ToString()
                         profile.txtName.Text = .Item("patronname").ToString()
                         profile.txtemail.Text = .Item("EMAIL").ToString()
                         profile.txtTel.Text = .Item("MOBILE").ToString()
@@ -289,13 +288,13 @@ Partial Public Class FrmCirReturn
                     dic.Add(row.Cells("ColPatronpayFinID").Value.ToString, row.Cells("ColPatronpayItemfine").Value.ToString)
                 Next
                 ' The lump sum may not exceed the total outstanding fine shown in txtrfine.
-                If CDbl(txtrfine.Text) < CDbl(txtamountpay.Text) Then
+                If txtamountpay.Text = "" OrElse CType(txtamountpay.Text, Integer) = 0 Then
                     MessageBox.Show(getMessage("โปรดระบุจำนวนเงินให้ถูกต้อง"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     txtamountpay.Focus()
                     txtamountpay.Select()
                     btnNormalPay.Enabled = True
                     Exit Sub
-                ElseIf txtamountpay.Text = "" OrElse CType(txtamountpay.Text, Integer) = 0 Then
+                ElseIf CDbl(txtrfine.Text) < CDbl(txtamountpay.Text) Then
                     MessageBox.Show(getMessage("โปรดระบุจำนวนเงินให้ถูกต้อง"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     btnNormalPay.Enabled = True
                     txtamountpay.Select()
