@@ -65,7 +65,7 @@ Partial Public Class FrmCirReturn
                 Exit Sub
             End If
             ' An empty or zero total is handled the same as no selected rows.
-            If lbAmountAll.Text = "" OrElse CInt(lbAmountAll.Text) = 0 Then
+            If lbAmountAll.Text = "" OrElse CDbl(lbAmountAll.Text) = 0 Then
                 MessageBox.Show(getMessage("โปรดเลือกรายการที่ต้องการจ่ายค่าปรับ"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 btnAllPay.Enabled = True
                 Exit Sub
@@ -91,6 +91,7 @@ Partial Public Class FrmCirReturn
                         Exit Sub
                     End If
                     Dim success As Boolean = False
+                    Dim paidBefore As Integer = listfinished.Count
                     ' CopyToDataTable throws on an empty sequence. payPatronid always comes from
                     ' dtPatron, so at least one row matches.
                     Dim dtPatronid As DataTable = (From u In dtPatron.AsEnumerable Where u.Field(Of String)("userid") = payPatronid).CopyToDataTable
@@ -100,7 +101,7 @@ Partial Public Class FrmCirReturn
                         ' balance left by the previous payment.
                         Dim patron As New CirPatron(drPatron("userid").ToString, True)
                         If PartDeposit = True And cbopaymenttyper.SelectedValue.ToString = "2" Then
-                            If patron.CurrentDeposit < txtamountpay.Text.Trim Then
+                            If patron.CurrentDeposit < CDbl(drPatron("itemfine")) Then
                                 ' Declining the top-up ends the whole payment at once. Fines
                                 ' already paid earlier in this loop stay paid, but no receipt is
                                 ' printed and no blocks are cleared for them.
@@ -116,23 +117,23 @@ Partial Public Class FrmCirReturn
                         End If
                         ' A fine whose Pay returns False is not added to listfinished, so its row
                         ' stays in the grid to be tried again.
-                        success = finid.Pay(InvoiceID, Fine.eTransactype.Pay, drPatron("itemfine"), cbopaymenttyper.SelectedValue.ToString, txtrefdoc.Text.Trim, "")
+                        success = finid.Pay(InvoiceID, Fine.eTransactype.Pay, drPatron("itemfine"), cbopaymenttyper.SelectedValue.ToString, txtrefdocr.Text.Trim, "")
                         If success AndAlso cbopaymenttyper.SelectedValue.ToString = "2" Then
                             patron.CurrentDeposit = CirPatron.GetCurrentDeposit(patron.rPatronid)
                             objUcPatron.lblcurrentDeposit.Text = patron.CurrentDeposit.ToString
                         End If
                         If success Then listfinished.Add(drPatron("finid").ToString)
                     Next
-                    If printInvoicetype <> ePrintinvoice.NotPrint And listfinished.Count > 0 Then
+                    If printInvoicetype <> ePrintinvoice.NotPrint And listfinished.Count > paidBefore Then
                         PrintReceipt(InvoiceID)
                     End If
 
-                    If listfinished.Count > 0 Then
-                        ' Blocks are removed from objPatron, the borrower loaded by the last scan,
-                        ' not from payPatronid.
-                        objPatron.DeletePatronBlock(BlockType.Rfine)
-                        objPatron.DeletePatronBlock(BlockType.lost)
-                        objPatron.DeletePatronBlock(BlockType.OverDue)
+                    If listfinished.Count > paidBefore Then
+                        ' Blocks are removed from payPatronid, the borrower whose fines were paid.
+                        Dim paidPatron As New CirPatron(payPatronid, True)
+                        paidPatron.DeletePatronBlock(BlockType.Rfine)
+                        paidPatron.DeletePatronBlock(BlockType.lost)
+                        paidPatron.DeletePatronBlock(BlockType.OverDue)
                         txtrefdocr.Text = ""
                         CirFormRefresh(Me)
                     End If
@@ -154,6 +155,7 @@ Partial Public Class FrmCirReturn
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", FormID, 10, "1") & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            btnAllPay.Enabled = True
         End Try
     End Sub
 
