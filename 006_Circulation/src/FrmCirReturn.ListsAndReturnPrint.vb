@@ -236,8 +236,8 @@ Partial Public Class FrmCirReturn
     Public Sub Show_Replay()
         Try
             dtHistory = Circulation.Show_Replay
-            dtHistory.Columns.Add("finestatus")
             If Not IsNothing(dtHistory) Then
+                dtHistory.Columns.Add("finestatus")
 
                 For Each _dr As DataRow In dtHistory.Rows
                     Dim finesstatus As String = ""
@@ -525,7 +525,9 @@ Partial Public Class FrmCirReturn
                     total -= CDbl(dgvReturnFine.Rows(e.RowIndex).Cells("ColReturnfineItemfine").Value)
                     ' Unchecking any single row also clears the check-all box.
                     If chkreturnfine.Checked Then
+                        RemoveHandler chkreturnfine.CheckStateChanged, AddressOf chkreturnfine_CheckStateChanged
                         chkreturnfine.Checked = False
+                        AddHandler chkreturnfine.CheckStateChanged, AddressOf chkreturnfine_CheckStateChanged
                     End If
                 End If
             Case Else
