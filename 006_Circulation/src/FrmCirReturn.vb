@@ -98,8 +98,10 @@ Partial Public Class FrmCirReturn
         ' The payment lists are bound and given a default before the handlers are attached, so
         ' that first selection does not run the handlers.
         loadPaymenttype()
+        RemoveHandler cboPaymenttype.SelectedIndexChanged, AddressOf cboPaymenttype_SelectedIndexChanged
         AddHandler cboPaymenttype.SelectedIndexChanged, AddressOf cboPaymenttype_SelectedIndexChanged
 
+        RemoveHandler cbopaymenttyper.SelectedIndexChanged, AddressOf cboPaymenttyper_SelectedIndexChanged
         AddHandler cbopaymenttyper.SelectedIndexChanged, AddressOf cboPaymenttyper_SelectedIndexChanged
     End Sub
 
