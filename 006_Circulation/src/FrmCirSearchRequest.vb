@@ -90,6 +90,8 @@ Public Class FrmCirSearchRequest
                         requestflagString = getMessage("ยกเลิกการขอยืม")
                     Case "5"
                         requestflagString = getMessage("ยกเลิกการขอยืมโดยเจ้าหน้าที่")
+                    Case Else
+                        requestflagString = ""
                 End Select
 
                 ' Values must stay in the designer's column order: check box, row number, item id,
