@@ -164,16 +164,15 @@ Public Class FrmCirSendmail
                     txtsubject.Select()
                     Exit Sub
                 End If
-            Else
-                If txtbody.Text = "" Then
-                    MessageBox.Show(getMessage("โปรดระบุเนื้อหา"))
-                    txtmailto.Select()
-                    Exit Sub
-                ElseIf txtsender.Text = "" Then
-                    MessageBox.Show(getMessage("โปรดระบุอีเมลผู้ส่ง"))
-                    txtsender.Select()
-                    Exit Sub
-                End If
+            End If
+            If txtbody.Text = "" Then
+                MessageBox.Show(getMessage("โปรดระบุเนื้อหา"))
+                txtbody.Select()
+                Exit Sub
+            ElseIf txtsender.Text = "" Then
+                MessageBox.Show(getMessage("โปรดระบุอีเมลผู้ส่ง"))
+                txtsender.Select()
+                Exit Sub
             End If
 
             ' A new SendMail is built for every attempt, so a failed try leaves nothing behind for
