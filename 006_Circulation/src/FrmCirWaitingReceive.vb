@@ -29,9 +29,10 @@ Public Class FrmCirWaitingReceive
     Public Overrides Sub Refresh()
         If UserPrivilege.Permission("CIRFLAGINTRANSIT") = False Then
             MessageBox.Show(getMessage("คุณไม่มีสิทธิทำรายการนี้"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            ' The close is queued with BeginInvoke, so the rest of this method still runs before
-            ' the form closes.
+            ' The close is queued with BeginInvoke, so the method exits here and the form closes
+            ' afterwards.
             Me.BeginInvoke(New MethodInvoker(AddressOf unloadMe))
+            Exit Sub
         End If
         ShowWaitingReceive()
         TabControl1.SelectedTab = TabPage1
@@ -92,7 +93,7 @@ Public Class FrmCirWaitingReceive
         ' the same, so the row-reading code below serves both languages.
         If LocalSettings.Default.SysCulture.ToString = "en" Then
             strSQL += " d.locationnameeng as locationname, "
-            strSQL += " nvl(m.fnameeng || ' ' || m.lnameeng , m.fnamethai || ' ' || m.lnamethai )as Patronname, "
+            strSQL += " nvl(trim(m.fnameeng || ' ' || m.lnameeng) , trim(m.fnamethai || ' ' || m.lnamethai) )as Patronname, "
             strSQL += " s.itemstatusname as itemstatusname "
         Else
             strSQL += " d.locationnamethai as locationname, "
@@ -391,6 +392,7 @@ Public Class FrmCirWaitingReceive
                     End If
 
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Finally
                     Cursor = Cursors.Default
                 End Try
