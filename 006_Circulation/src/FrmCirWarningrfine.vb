@@ -79,7 +79,7 @@ Public Class FrmCirWarningRfine
         Try
             Me.Cursor = Cursors.WaitCursor
             showWarningfineList(type, args)
-            If BelsaVik.Parameters.getParam("ORGCODE") = "ELNOVIK" Then
+            If ELNOVIKWarning Then
                 ShowDataAll()
             Else
                 ' rowCount must be set before ShowDataPage, because the page bounds use it.
@@ -178,7 +178,7 @@ Public Class FrmCirWarningRfine
             strSQL = " select c.cirid ,c.duedate,c.returndate, u.barcode as patroncode, m.email ,m.mobile, t.totalmoney as itemfine  "
             strSQL &= " ,i.itemid, i.barcode, b.title, i.callno "
             If LocalSettings.Default.SysCulture.ToString = "en" Then
-                strSQL &= " ,nvl(f.prefixabbnameeng,f.prefixabbnamethai) || ' ' || nvl(m.fnameeng || ' ' || m.lnameeng , m.fnamethai || ' ' || m.lnamethai) as patronname "
+                strSQL &= " ,nvl(f.prefixabbnameeng,f.prefixabbnamethai) || ' ' || nvl(m.fnameeng, m.fnamethai) || ' ' || nvl(m.lnameeng, m.lnamethai) as patronname "
                 strSQL &= " ,y.pttypenameeng  as patrontype"
             Else
                 strSQL &= " ,nvl(f.prefixabbnamethai,f.prefixabbnameeng) || m.fnamethai || ' ' || m.lnamethai as patronname "
