@@ -51,7 +51,9 @@ Public Class FrmCirWarningsetting
 
     Private Sub btnbrowse_Click(sender As System.Object, e As System.EventArgs) Handles btnbrowse.Click
 
-        FolderBrowserDialog1.ShowDialog()
+        If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then
+            Exit Sub
+        End If
 
         txtpath.Text = FolderBrowserDialog1.SelectedPath
 
@@ -76,7 +78,7 @@ Public Class FrmCirWarningsetting
                     'Fine
                     SaveSetting("belsavik3_0", "cirsetting", "CIRWARNRFINE", txtpath.Text.Trim())
             End Select
-            Pathfile = txtpath.Text
+            Pathfile = txtpath.Text.Trim()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
