@@ -62,6 +62,9 @@ Public Class FrmDDSelectTimesSend
 
             For Each ddlocationid As String In locationLst
                 Dim dt As DataTable = GetNextSVTime(dtlocationSvtime, ddlocationid)
+                If dt.Rows.Count = 0 Then
+                    dt.Rows.Add("", "")
+                End If
                 ' Show results in grid
                 Dim displaytext As String = dt.Rows(0)("displaydate").ToString
                 ' The values follow the column order: name, display text, id, value.
@@ -220,12 +223,12 @@ Public Class FrmDDSelectTimesSend
                 ' holds only the name.
                 responseOfficer = txtresponseofficer.Tag.ToString
             End If
+            ' This line is inside the Try, so the dialog returns OK only when no error was shown.
+            DialogResult = Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", FormID, 5, "1") & vbNewLine & ex.Message)
         End Try
-        ' This line is outside the Try, so the dialog returns OK even after an error was shown.
-        DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
     Private Sub btnSearchRespOfficer_Click(sender As Object, e As EventArgs) Handles btnSearchRespOfficer.Click
