@@ -152,7 +152,9 @@ Public Class FrmDDSelectTimesSendAdd
 
     Private Sub chkallsvtime_CheckStateChanged(sender As Object, e As EventArgs)
         SaveSetting("belsavik3_0", "cirsetting", "ddallsvtime", chkallsvtime.Checked.ToString)
-        Call Loaddata()
+        If ddlocationid <> "" Then
+            Call Loaddata()
+        End If
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
