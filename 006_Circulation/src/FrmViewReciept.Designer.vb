@@ -53,7 +53,7 @@ Partial Class FrmViewReciept
         'txtInvoiceID
         '
         Me.txtInvoiceID.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.txtInvoiceID.Location = New System.Drawing.Point(946, 0)
+        Me.txtInvoiceID.Location = New System.Drawing.Point(610, 0)
         Me.txtInvoiceID.Name = "txtInvoiceID"
         Me.txtInvoiceID.Size = New System.Drawing.Size(124, 23)
         Me.txtInvoiceID.TabIndex = 3
