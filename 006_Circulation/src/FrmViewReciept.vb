@@ -87,7 +87,7 @@ Public Class FrmViewReciept
 
         ' GetFullPath resolves against the current working directory, so the template is found
         ' only from the expected start folder.
-        ReportViewer1.LocalReport.ReportPath = System.IO.Path.GetFullPath("...\...\...\PolicyManagement\cir\receipttemplate.rdlc")
+        ReportViewer1.LocalReport.ReportPath = System.IO.Path.GetFullPath("..\..\..\PolicyManagement\cir\receipttemplate.rdlc")
         ' Cleared first so each Enter press replaces the source rather than adding a second one
         ' with the same name.
         ReportViewer1.LocalReport.DataSources.Clear()
