@@ -124,7 +124,8 @@ Public Class HoldPolicy
         Dim dt1 As DataTable
         Dim dt2 As DataTable
         ' Reset so a missing row yields 0 rather than a value from an earlier call.
-        ' maxrepeatItemhold is not in this list.
+        ' maxrepeatItemhold is in this list as well.
+        maxrepeatItemhold = 0
         maxhold = 0
         maxbibhold = 0
         holdday = 0
