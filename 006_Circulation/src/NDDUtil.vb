@@ -16,6 +16,7 @@ Public Class NDDUtil
             Sql &= " order by provincename"
             GetProvince = db.GetRows(Sql)
             If db.GetError <> "" Then
+                GetProvince = Nothing
             End If
         Catch ex As Exception
         End Try
