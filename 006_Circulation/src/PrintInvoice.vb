@@ -34,6 +34,7 @@ Public Class PrintInvoice
     Dim PrDlg As New PrintDialog
     Dim rowindex As Integer
     Dim fontheight As Single
+    Dim invoiceMapped As Boolean = False
     ''' <summary>
     ''' fintype "1" uses the fine template and "2" the lost-item template. When printInvoicetype is
     ''' 0, nothing is loaded and Print does nothing.
@@ -410,7 +411,7 @@ Public Class PrintInvoice
     ''' </summary>
     Private Sub CreateInvoice()
 
-        MapInvoiceData()
+        invoiceMapped = MapInvoiceData()
         rowindex = 0
 
         Try
@@ -431,6 +432,9 @@ Public Class PrintInvoice
         End If
 
         CreateInvoice()
+        If Not invoiceMapped Then
+            Exit Sub
+        End If
         Dim copy As String = GetSetting("belsavik3_0", "setting", "SlipCopy", "1")
         Try
             ' With no saved printer the user picks one. Cancelling the dialog prints nothing.
@@ -553,7 +557,7 @@ Public Class PrintInvoice
             If data2 <> "" Then
                 Dim ck As Single = xPosr - (xPosc + ev.Graphics.MeasureString(text, printFont).Width)
                 If ck < 10 Then
-                    While ((xPosr - (xPosc + ev.Graphics.MeasureString(text, printFont).Width)) < 10)
+                    While text.Length > 0 AndAlso ((xPosr - (xPosc + ev.Graphics.MeasureString(text, printFont).Width)) < 10)
                         text = text.Substring(0, text.Length - 1)
                     End While
                 End If
@@ -587,7 +591,9 @@ Public Class PrintInvoice
                 aPageSetUp.Landscape = False
                 ' Ordinary printers use A4Small. Margins come from Padding in the order left, top,
                 ' right, bottom, and values are converted to Integer.
-                aPageSetUp.PaperSize.RawKind = Printing.PaperKind.A4Small
+                Dim aPaper As Printing.PaperSize = aPageSetUp.PaperSize
+                aPaper.RawKind = Printing.PaperKind.A4Small
+                aPageSetUp.PaperSize = aPaper
                 If Not IsNothing(Padding) Then
                     PrDoc.OriginAtMargins = False
                     aPageSetUp.Margins.Left = Padding(0)
