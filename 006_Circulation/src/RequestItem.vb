@@ -185,13 +185,13 @@ Public Class RequestItem
     End Function
 
     ''' <summary>
-    ''' Transit rows with status 2 or 4 are excluded. Returns "" after a query error.
+    ''' Transit rows with status 2 or 3 are excluded. Returns "" after a query error.
     ''' </summary>
     Shared Function FindIntransitReqID(ByVal itemid As String) As String
         Dim strSQL As String = ""
         Dim requestID As String = ""
         strSQL = "select requestid from lib_cirintransit where itemid = :itemid "
-        strSQL &= " and status not in ('2','4') "
+        strSQL &= " and status not in ('2','3') "
         strSQL &= " order by ctid "
         Dim d As New Database.DbExecute
         Dim params(0) As Database.SQLParam
@@ -438,7 +438,6 @@ Public Class RequestItem
                 comm.Parameters.Add(":itemid", item.itemid)
                 comm.Parameters.Add(":status", "1")
                 comm.CommandText = strSQL
-                comm.ExecuteReader()
 
                 Dim reader As OracleDataReader
                 reader = comm.ExecuteReader()
@@ -449,6 +448,7 @@ Public Class RequestItem
                         sourceid_ = reader.GetInt32(0)
                         destinationid_ = reader.GetInt32(1)
                     End While
+                    reader.Close()
 
                     strSQL = "update lib_cirintransit"
                     strSQL &= " set sourceid = :sourceid"
@@ -467,6 +467,7 @@ Public Class RequestItem
                     comm.CommandText = strSQL
                     comm.ExecuteNonQuery()
                 Else
+                    reader.Close()
                     strSQL = "insert into lib_cirintransit(ctid, itemid, sourceid, destinationid, transittype, requestid, status)"
                     strSQL &= " values((select nvl(max(ctid),0)+1 from lib_cirintransit ),:itemid, :sourceid, :destinationid, :transittype, :requestid, :status)"
                     comm.Parameters.Clear()
