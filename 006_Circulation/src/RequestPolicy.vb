@@ -62,7 +62,7 @@ Public Class RequestPolicy
                     MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", FormID, "", "1") & vbNewLine & db.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Return False
                 End If
-            Else
+            ElseIf minfo.Rows.Count > 0 Then
                 feerate = minfo.Rows(0)("ddcosttyperate")
                 feetypeid = minfo.Rows(0)("ddcosttypeid")
 
