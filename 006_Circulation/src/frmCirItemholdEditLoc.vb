@@ -39,6 +39,7 @@ Public Class FrmCirItemholdEditLoc
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         ' The caller reads the chosen locationid from selectlocation after OK.
+        If cboLocation.SelectedValue Is Nothing Then Exit Sub
         selectlocation = cboLocation.SelectedValue.ToString
         Me.DialogResult = Windows.Forms.DialogResult.OK
 
