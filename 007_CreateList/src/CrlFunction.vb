@@ -191,26 +191,27 @@ Public Class CrlFunction
             whereList = New List(Of String)
             tbllist = "from "
             subquery = "where "
+            Dim grpStates As List(Of Statement) = groupList(grp).ToList
 
             For Each state In groupList(grp)
                 ' Takes the first field whose ID matches. An unknown FieldID throws here.
                 stateTable = dtAllField.Where(Function([field]) [field].fieldID = state.FieldID).Select(Function([field]) [field].tableName)(0)
 
                 If isCross Then
-                    joinTableCross(fromList, whereList, stateTable, StateList)
+                    joinTableCross(fromList, whereList, stateTable, grpStates)
                 Else
                     Select Case DispType
                         Case CreateListType.Bibliographic
-                            joinTableBib(fromList, whereList, stateTable, StateList)
+                            joinTableBib(fromList, whereList, stateTable, grpStates)
                         Case CreateListType.Item
                             joinTableItem(fromList, whereList, stateTable)
                         Case CreateListType.Patron
                             joinTablePatron(fromList, whereList, stateTable)
                         Case CreateListType.Circulation
                         Case CreateListType.Authority
-                            joinTableAuth(fromList, whereList, stateTable, StateList)
+                            joinTableAuth(fromList, whereList, stateTable, grpStates)
                         Case CreateListType.Journal_Index
-                            joinTableJmarc(fromList, whereList, stateTable, StateList)
+                            joinTableJmarc(fromList, whereList, stateTable, grpStates)
                     End Select
                 End If
 
@@ -243,7 +244,7 @@ Public Class CrlFunction
                 If sufield.tableName.ToLower = "v_bibsubfield" Then
                     ' Subfield columns are read from that statement's sf_ derived table and not
                     ' from v_bibsubfield.
-                    subsubquery &= "sf_" & grp & idx & "." & sufield.tableFieldName
+                    subsubquery &= "sf_0" & grpStates.Take(idx).Count(Function(st) dtAllField.Any(Function(f) f.fieldID = st.FieldID AndAlso f.tableName.ToLower = "v_bibsubfield")) & "." & sufield.tableFieldName
                 Else
                     subsubquery &= sufield.tableName & "." & sufield.tableFieldName
                 End If
@@ -418,9 +419,9 @@ Public Class CrlFunction
                 Case "v_bibsubfield"
                     Dim currentSubfield As String() = {}
 
-                    ' Builds one derived table for every subfield statement in the whole
-                    ' StateList, across all groups, not just the current one. The subfield code is
-                    ' the last character of the field's tableFieldName.
+                    ' Builds one derived table for every subfield statement in the StateList
+                    ' passed in, which for a group subquery holds only that group. The subfield
+                    ' code is the last character of the field's tableFieldName.
                     Dim sfDtlList = From state In StateList
                                     Join field In dtAllField On state.FieldID Equals field.fieldID
                                     Where field.tableName.ToLower = "v_bibsubfield"
@@ -452,8 +453,8 @@ Public Class CrlFunction
                             subtmp &= dtAllField.Where(Function([field]) [field].fieldID = currentSubfield(0)).Select(Function([field]) [field].tableName & "." & [field].tableFieldName)(0)
                             subtmp &= dtAllCond.Where(Function([cond]) [cond].condID = currentSubfield(1)).Select(Function([cond]) [cond].condSymbol)(0) & "'" & EscapeSql(currentSubfield(2)) & "') sf_" & cnt & cnt2
                             ' The alias is "sf_" followed by the group and row numbers, so group 0
-                            ' row 1 gives sf_01. genQueryType refers to the same alias by its own
-                            ' grp and idx, so both must name the same derived table.
+                            ' row 1 gives sf_01. genQueryType passes one group at a time and refers
+                            ' to the alias as sf_0 plus the row's place among the subfield rows.
                             If Not fromList.Contains(subtmp) Then fromList.Add(subtmp)
                             whereList.Add("sf_" & cnt & cnt2 & ".bibid=lib_item.bibid ")
                         Next
