@@ -32,7 +32,7 @@ Partial Public NotInheritable Class FrmCreateList
         ' takes them as arguments.
         tslType.Text = getTypeName(listtypeid)
         setRecordType()     'ตรวจสอบ record type สำหรับ list type นี้
-        dtAllField = getAllField()
+        dtAllField = If(getAllField(), New List(Of Field))
         dtAllCond = getAllCond()
         setFieldDisplay()
         crlFunc = New CrlFunction(dtAllField, dtAllCond)
