@@ -133,7 +133,7 @@ Partial Public NotInheritable Class FrmCreateList
             If errMsg <> "" Then MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "11", 2, 4, "1") & vbCrLf & errMsg, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End If
 
-        If dt.Rows.Count > 0 Then
+        If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then
             Dim dr As DataRow = dt.Rows(0)
 
             ' Once at least one review file belongs to this list, the condition editor and its
@@ -217,9 +217,12 @@ Partial Public NotInheritable Class FrmCreateList
                     ' A flexible field stores an id, and the name shown is looked up in the
                     ' id/name columns returned by fieldSQL. Quotes are doubled for the
                     ' DataTable.Select filter, so O'Neil is searched as id='O''Neil'.
-                    value1 = dtTmp.Select("id='" & value1.Replace("'", "''") & "'")(0).Item("name").ToString
-                    If value2 <> "" Then _
-                        value2 = dtTmp.Select("id='" & value2.Replace("'", "''") & "'")(0).Item("name").ToString
+                    Dim found As DataRow() = dtTmp.Select("id='" & value1.Replace("'", "''") & "'")
+                    If found.Length > 0 Then value1 = found(0).Item("name").ToString
+                    If value2 <> "" Then
+                        found = dtTmp.Select("id='" & value2.Replace("'", "''") & "'")
+                        If found.Length > 0 Then value2 = found(0).Item("name").ToString
+                    End If
                 End If
 
                 'Condition
@@ -341,7 +344,7 @@ Partial Public NotInheritable Class FrmCreateList
             If errMsg <> "" Then MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "11", 2, 6, "1") & vbCrLf & errMsg, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End If
 
-        If dt.Rows.Count > 0 Then
+        If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then
             Dim dr As DataRow = dt.Rows(0)
 
             txtRvfName.Text = dr("rvfname").ToString
