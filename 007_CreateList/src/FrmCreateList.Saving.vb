@@ -457,13 +457,17 @@ Partial Public NotInheritable Class FrmCreateList
 
                             ByteData = Encoding.UTF8.GetBytes(RecVal)
                             ' Each row's text must fit 4000 bytes of UTF-8, not 4000 characters.
-                            ' Longer text keeps its first 3997 bytes plus the three-byte "...",
-                            ' giving exactly 4000. For example, a 5,000-byte row is stored as 3997
-                            ' bytes and "...".
+                            ' Longer text keeps at most its first 3997 bytes, ending on a whole
+                            ' character, plus the three-byte "...", giving at most 4000. For
+                            ' example, a 5,000-byte row is stored as at most 3997 bytes and "...".
                             If ByteData.Length > 4000 Then
                                 Dim ByteLimit(4000) As Byte
                                 Array.Copy(ByteData, ByteLimit, 3997)
-                                RecVal = Encoding.UTF8.GetString(ByteLimit, 0, 3997) & "..."
+                                Dim CutLen As Integer = 3997
+                                While CutLen > 0 AndAlso (ByteData(CutLen) And &HC0) = &H80
+                                    CutLen -= 1
+                                End While
+                                RecVal = Encoding.UTF8.GetString(ByteLimit, 0, CutLen) & "..."
                             End If
 
                             strSQL = "insert into lib_crlreviewfilerec(rvfrecdata, rvfid) values(:RecData, :RvfID) "
