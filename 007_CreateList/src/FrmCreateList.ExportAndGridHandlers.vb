@@ -106,16 +106,20 @@ Partial Public NotInheritable Class FrmCreateList
                     For Each col As DataColumn In dtReview.Columns
                         rowdata &= dtReview.Rows(i)(col).ToString & ChrW(18)
                     Next
-                    rowdata = rowdata.Trim(ChrW(18))
+                    rowdata = rowdata.TrimEnd(ChrW(18))
 
                     Dim bytes As Byte()
                     bytes = System.Text.Encoding.UTF8.GetBytes(rowdata)
-                    ' Rows whose UTF-8 form is longer than 4000 bytes are cut to their first 3997
-                    ' bytes and marked with "...". Thai characters take three bytes each in UTF-8,
+                    ' Rows whose UTF-8 form is longer than 4000 bytes are cut to at most their first
+                    ' 3997 bytes, ending on a whole character, and marked with "...". Thai characters take three bytes each in UTF-8,
                     ' so a row of 1,400 Thai characters (4,200 bytes) is cut.
                     If bytes.Length > 4000 Then
-                        Dim newBytes(4000) As Byte
-                        Array.Copy(bytes, newBytes, 3997)
+                        Dim cut As Integer = 3997
+                        Do While cut > 0 AndAlso (bytes(cut) And &HC0) = &H80
+                            cut -= 1
+                        Loop
+                        Dim newBytes(cut - 1) As Byte
+                        Array.Copy(bytes, newBytes, cut)
                         rowdata = System.Text.Encoding.UTF8.GetString(newBytes) & "..."
                     End If
 
@@ -179,15 +183,17 @@ Partial Public NotInheritable Class FrmCreateList
         e.Result = ExportEXCELFile(e.Arguments(0).ToString)
     End Sub
 
+    Private _csvExportOk As Boolean
+
     Private Sub ExportCSV(ByVal sender As Object, ByVal e As BelsaVik.LoadingEventArgs)
         e.Result = False
         e.Window.ProgressStyle = System.Windows.Forms.ProgressBarStyle.Marquee
 
-        ' ExportCSVFile shows its own errors and returns nothing, so this handler sets the result
-        ' to True whatever happened.
+        ' ExportCSVFile shows its own errors and returns nothing, so this handler takes the result
+        ' from the flag it leaves behind.
         ExportCSVFile(e.Arguments(0).ToString)
 
-        e.Result = True
+        e.Result = _csvExportOk
     End Sub
 #End Region
 
@@ -250,6 +256,7 @@ Partial Public NotInheritable Class FrmCreateList
     End Function
 
     Public Sub ExportCSVFile(ByVal expFilename As String)
+        _csvExportOk = True
         Try
             ' Encoding.Unicode writes UTF-16 little-endian with a byte order mark, which can hold
             ' the Thai text in the title lines.
@@ -281,6 +288,7 @@ Partial Public NotInheritable Class FrmCreateList
                 Try
                     sw.Flush()
                 Catch ex As Exception
+                    _csvExportOk = False
                     MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "11", 2, 13, "2") & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Finally
 
@@ -288,6 +296,7 @@ Partial Public NotInheritable Class FrmCreateList
 
             End Using
         Catch ex As Exception
+            _csvExportOk = False
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "11", 2, 13, "1") & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
 
@@ -339,7 +348,7 @@ Partial Public NotInheritable Class FrmCreateList
     Private Sub dgvRecord_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvRecord.CellDoubleClick
         ' A grid with only the row-number column holds no records. Column 1 carries the record key
         ' that each editor below is opened with.
-        If dgvRecord.ColumnCount = 1 Then Return
+        If dgvRecord.ColumnCount = 1 OrElse dgvRecord.CurrentRow Is Nothing Then Return
 
         Select Case _listtypeid
             Case CreateListType.Bibliographic
