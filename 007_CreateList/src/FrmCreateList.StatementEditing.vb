@@ -95,7 +95,7 @@ Partial Public NotInheritable Class FrmCreateList
 
             Case ColValue2.Name
 
-                Dim CondID As String = dgvStatement.Rows(Cell.RowIndex).Cells(ColCond.Name).Value
+                Dim CondID As String = dgvStatement.Rows(Cell.RowIndex).Cells(ColCond.Name).Tag
                 If CondID Is Nothing Then
                     Cell.ReadOnly = True
                     Exit Sub
