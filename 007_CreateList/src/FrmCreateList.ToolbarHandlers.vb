@@ -352,13 +352,15 @@ Partial Public NotInheritable Class FrmCreateList
             'display to dataview
             If frSort.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Dim getSortCol As List(Of String) = frSort.getSortCol
+                Dim idColName As String = dt.Columns(0).ColumnName
                 'set order in columns 
                 For c As Integer = 0 To getSortCol.Count - 1
                     ' Moving each chosen sort column to ordinal c puts the sort columns first, in
                     ' the order they were picked. Unpicked columns keep their relative order
-                    ' behind them.
+                    ' behind them. The ID column is then put back at ordinal 0.
                     dt.Columns(getSortCol.Item(c)).SetOrdinal(c)
                 Next
+                dt.Columns(idColName).SetOrdinal(0)
                 'sort in dataview
                 'Sort each position 
                 Dim dv As DataView = dt.DefaultView
