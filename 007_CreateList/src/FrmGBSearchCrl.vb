@@ -142,7 +142,9 @@ Public NotInheritable Class FrmGBSearchCrl
                 .Cells("ColCrlDesc").Value = row("CRLDESCRIPTION").ToString
                 .Cells("ColCrlOfficer").Value = row("officer").ToString
                 .Cells("ColCrlTotal").Value = row("total").ToString
-                .Cells("ColCrlDate").Value = CDate(BelsaVik.Dates.DateTime.to_ShortDate(row("CRLHISDATE").ToString)).ToString("dd MMM yyyy")
+                If row("CRLHISDATE").ToString.Trim <> "" Then
+                    .Cells("ColCrlDate").Value = CDate(BelsaVik.Dates.DateTime.to_ShortDate(row("CRLHISDATE").ToString)).ToString("dd MMM yyyy")
+                End If
                 .Cells("ColCrlID").Value = row("crlid").ToString
 
             End With
@@ -195,6 +197,7 @@ Public NotInheritable Class FrmGBSearchCrl
         For i As Integer = 0 To arrCrlField.Length - 1
             Dim strFieldID As String = arrCrlField(i)
             Dim crlField As Field = (From f As Field In dtAllField Where f.fieldID = strFieldID).Select(Function(f) f).FirstOrDefault
+            If crlField Is Nothing Then Continue For
             strField.Add(crlField.tableName & "." & crlField.tableFieldName)
             strHeader.Add(crlField.listFieldName)
             crlField = Nothing
@@ -235,6 +238,7 @@ Public NotInheritable Class FrmGBSearchCrl
         ' Column 0 of the result keeps its query name. Columns 1..n take the headers in field
         ' order, so column i gets strHeader(i-1); with three list fields, columns 1, 2 and 3 get
         ' headers 0, 1 and 2.
+        If dt Is Nothing Then Exit Sub
         For i As Integer = 1 To dt.Columns.Count - 1
             dt.Columns(i).ColumnName = strHeader.Item(i - 1)
         Next
