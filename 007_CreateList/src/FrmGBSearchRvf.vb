@@ -59,15 +59,15 @@ Partial Public NotInheritable Class FrmGBSearchRvf
         strSQL &= "   left join lib_crltype  on lib_crl.TYPEID = lib_crltype.TYPEID "
         strSQL &= "   left join LIB_PTOFFICER  on  LIB_CRLRVFHISTORY.OFFICERID = LIB_PTOFFICER.OFFICERID"
         strSQL &= "   left join LIB_PTMEMBER  on  LIB_PTMEMBER.MEMBERID = LIB_PTOFFICER.MEMBERID"
-        strSQL &= "  where rvfstatus=1 and (rvfprivacy=1 or LIB_CRLREVIEWFILE.officerid='2') "
+        strSQL &= "  where rvfstatus=1 and (rvfprivacy=1 or LIB_CRLREVIEWFILE.officerid=:OfficerID) "
         strSQL &= "   and LIB_CRLRVFHISTORY.CRLACTIONID = 4"
         strSQL &= " and lib_crltype.TYPEID=:TypeID"
         strSQL &= "  order by lower(rvfname)"
         Dim pc(3) As Database.SQLParam
-        pc(0) = New Database.SQLParam(":TypeID", typeid, OracleDbType.Varchar2, 100)
-        pc(1) = New Database.SQLParam(":Status", "1", OracleDbType.Varchar2, 100)
+        pc(0) = New Database.SQLParam(":OfficerID", Member.Users.UserID, OracleDbType.Varchar2, 100)
+        pc(1) = New Database.SQLParam(":TypeID", typeid, OracleDbType.Varchar2, 100)
         pc(2) = New Database.SQLParam(":Privacy", "1", OracleDbType.Varchar2, 100)
-        pc(3) = New Database.SQLParam(":OfficerID", Member.Users.UserID, OracleDbType.Varchar2, 100)
+        pc(3) = New Database.SQLParam(":Status", "1", OracleDbType.Varchar2, 100)
 
         Dim da As New Database.DbExecute
         Dim dt As DataTable = da.GetRows(strSQL, pc)
