@@ -278,7 +278,7 @@ Public NotInheritable Class FrmGbCommand
             End If
             ' Values too short to hold the position range are skipped, which also keeps Remove
             ' from going out of range.
-            If res.Length < (strStart + strLength) Then
+            If res Is Nothing OrElse res.Length < (strStart + strLength) Then
                 Continue For
             End If
             newList.Add(r, New List(Of String) From {res}) 'Before update
@@ -589,7 +589,7 @@ Public NotInheritable Class FrmGbCommand
                         For Each t As Match In Regex.Matches(subValue, "\x1F" & subfield & "[^\p{C}]+", RegexOptions.IgnoreCase)
                             ' Insert(2, …) puts the new text after the delimiter and the code
                             ' letter. Example: with Data1 "Dr. ", "␟aSmith" becomes "␟aDr. Smith".
-                            subValue = Regex.Replace(subValue, "(" & t.ToString & ")", t.ToString.Insert(2, commArgs.Data1))
+                            subValue = subValue.Replace(t.ToString, t.ToString.Insert(2, commArgs.Data1))
                         Next
                         subValue = Regex.Replace(subValue, "\s{2,}", " ")
                         subValue = String.Join(Char.ConvertFromUtf32(18), {row("tagid").ToString, row("indicator1").ToString, row("indicator2").ToString, subValue})
@@ -597,7 +597,7 @@ Public NotInheritable Class FrmGbCommand
                     Case "15" 'Add after
                         Dim subValue As String = row("subfield").ToString
                         For Each t As Match In Regex.Matches(res, "\x1F" & subfield & "[^\p{C}]+", RegexOptions.IgnoreCase)
-                            subValue = Regex.Replace(subValue, "(" & t.ToString & ")", t.ToString & commArgs.Data1)
+                            subValue = subValue.Replace(t.ToString, t.ToString & commArgs.Data1)
                         Next
                         subValue = Regex.Replace(subValue, "\s{2,}", " ")
                         subValue = String.Join(Char.ConvertFromUtf32(18), {row("tagid").ToString, row("indicator1").ToString, row("indicator2").ToString, subValue})
@@ -692,6 +692,7 @@ Public NotInheritable Class FrmGbCommand
         ' If the connection does not open, nothing runs and every result entry stays Nothing, so
         ' the counts shown afterwards are all zero.
         If dbExec.OpenConn Then
+            Try
             GbComm.Connection = dbExec.Conn
             ' The lib_gb header is written before any per-row transaction starts, so it stays even
             ' if every row fails. Its RETURNING value becomes the gbid of every lib_gbdata row
@@ -769,7 +770,9 @@ Public NotInheritable Class FrmGbCommand
                     tran.Rollback()
                 End Try
             Next
-            dbExec.CloseConn()
+            Finally
+                dbExec.CloseConn()
+            End Try
         End If
         ' The journal list is reindexed only when no bibliographic IDs were collected. Each ID is
         ' reindexed once per row it appears in, and the second argument is True for IDs that start
@@ -950,9 +953,11 @@ Public NotInheritable Class FrmGbCommand
         If e.ColumnIndex = dgvPreview.Columns(ColData.Name).Index Then
             e.PaintBackground(e.ClipBounds, True)
             e.Graphics.TextRenderingHint = System.Drawing.Text.TextRenderingHint.ClearTypeGridFit
-            e.Graphics.DrawString(e.FormattedValue.ToString(), _
-                e.CellStyle.Font, New SolidBrush(e.CellStyle.ForeColor), _
-                e.CellBounds)
+            Using textBrush As New SolidBrush(e.CellStyle.ForeColor)
+                e.Graphics.DrawString(e.FormattedValue.ToString(), _
+                    e.CellStyle.Font, textBrush, _
+                    e.CellBounds)
+            End Using
             e.Handled = True
         End If
     End Sub
