@@ -517,20 +517,25 @@ Public NotInheritable Class FrmGbSearch
                                      End Function) Then
 
                     dgvStatement.CurrentRow.Cells(ColCond.Name).Value = "="
+                    dgvStatement.CurrentRow.Cells(ColCond.Name).Tag = dtAllCond.Where(Function(cond)
+                                                                                          Return cond.condSymbol = "="
+                                                                                      End Function).Select(Function(cond)
+                                                                                                               Return cond.condID
+                                                                                                           End Function)(0)
                     dgvStatement.CurrentRow.Cells(ColValue2.Name).Value = ""
                     dgvStatement.CurrentRow.Cells(ColValue2.Name).Style.BackColor = Color.LightGray
                 End If
             End If
-            ' Only fields with a lookup SQL have their values cleared, because codes picked for
-            ' the old field would not be in the new list. Free text typed for other fields stays.
+            ' Only fields with a lookup SQL have their shown values cleared, because codes picked for
+            ' the old field would not be in the new list. Free text typed for other fields stays,
+            ' but value codes kept from the old field are always dropped.
             If fld.fieldSQL <> "" Then
                 dgvStatement.CurrentRow.Cells(ColValue1.Name).Value = Nothing
                 dgvStatement.CurrentRow.Cells(ColValue2.Name).Value = Nothing
 
-                dgvStatement.CurrentRow.Cells(ColValue1.Name).Tag = Nothing
-                dgvStatement.CurrentRow.Cells(ColValue2.Name).Tag = Nothing
-
             End If
+            dgvStatement.CurrentRow.Cells(ColValue1.Name).Tag = Nothing
+            dgvStatement.CurrentRow.Cells(ColValue2.Name).Tag = Nothing
         Else
             'Tag to field.table ITEM
             ' Mono leaves the menu open over the dialog the item opens; it closes first, as in .NET.
