@@ -153,15 +153,18 @@ Public NotInheritable Class FrmList007
 		Dim isValue2 As Boolean = (From cnd As Cond In dtAllCond Where cnd.condSymbol = cmbCondition.SelectedItem.ToString And cnd.condValue2 = "1").Any
 		If isLookup = True Then
 			txtValue1.Text = ""
+			txtValue1.Tag = Nothing
 			txtValue1.ReadOnly = True
 			txtValue1.BackColor = SystemColors.Window
 
 			If isValue2 = True Then
 				txtValue2.Text = ""
+				txtValue2.Tag = Nothing
 				txtValue2.ReadOnly = True
 				txtValue2.BackColor = SystemColors.Window
 			Else
 				txtValue2.Text = ""
+				txtValue2.Tag = Nothing
 				txtValue2.ReadOnly = True
 				txtValue2.BackColor = SystemColors.Control
 			End If
