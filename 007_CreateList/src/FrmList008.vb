@@ -137,11 +137,13 @@ Public NotInheritable Class FrmList008
         ' Lookup fields are cleared and made read-only, so only a menu pick can fill them.
         If isEditField Then
             txtValue1.Text = ""
+            txtValue1.Tag = Nothing
             txtValue1.ReadOnly = True
             ' The Window colour marks a box as in use even while it is read-only.
             txtValue1.BackColor = SystemColors.Window
             If isSelectValue2 Then
                 txtValue2.Text = ""
+                txtValue2.Tag = Nothing
                 txtValue2.ReadOnly = True
                 txtValue2.BackColor = SystemColors.Window
             Else
