@@ -132,6 +132,9 @@ Public NotInheritable Class FrmListInd
         _fieldID = If(rdbPos1.Checked, rdbPos1.Tag, rdbPos2.Tag).ToString
         ' Needs dtAllCond, which is loaded only after a three-digit tag is entered; (0) throws if
         ' no condition matches the selected symbol.
+        If dtAllCond Is Nothing Then
+            Exit Sub
+        End If
         _condID = (From cond As Cond In dtAllCond Where cond.condSymbol = CStr(cmbCondition.SelectedItem) Select cond.condID)(0)
         ' The value is the Tag of the picked menu item, not the text the user sees.
         _value = CStr(txtValue1.Tag)
@@ -149,9 +152,9 @@ Public NotInheritable Class FrmListInd
     End Sub
 
     Private Sub txtTagID_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTagID.TextChanged
-        ' Retyping the tag reloads conditions and clears any picked value, always through
-        ' rdbPos1's field.
-        rdbPos_CheckedChanged(rdbPos1, System.EventArgs.Empty)
+        ' Retyping the tag reloads conditions and clears any picked value, through the
+        ' selected position's field.
+        rdbPos_CheckedChanged(If(rdbPos1.Checked, rdbPos1, rdbPos2), System.EventArgs.Empty)
     End Sub
 
     Private Sub rdbPos_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rdbPos1.CheckedChanged, rdbPos2.CheckedChanged
@@ -175,6 +178,9 @@ Public NotInheritable Class FrmListInd
         If txtTagID.Text.Trim.Length = 3 Then
             ' Indicator position is sent as "1" or "2" to match indicatorno.
             Dim Indicator As List(Of String) = getIndicator(txtTagID.Text, If(rdbPos1.Checked = True, "1", "2"))
+            If Indicator Is Nothing Then
+                Exit Sub
+            End If
             cmsValue.Items.Clear()
             For Each Ind As String In Indicator
                 Dim item As ToolStripItem = New ToolStripMenuItem()
