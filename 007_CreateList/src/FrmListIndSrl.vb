@@ -78,6 +78,7 @@ Public NotInheritable Class FrmListIndSrl
         _fieldID = If(Me.rdbPos1.Checked = True, Me.rdbPos1.Tag, Me.rdbPos2.Tag).ToString
         ' This takes the first condition whose symbol matches "=" or "!=". New selects index 0, so
         ' there is always a selected item.
+        If dtAllCond Is Nothing Then Return
         _condID = (From cond In dtAllCond
                     Where cond.condSymbol = CStr(Me.cmbCondition.SelectedItem)
                     Select cond.condID)(0)
@@ -97,7 +98,7 @@ Public NotInheritable Class FrmListIndSrl
     Private Sub txtTagID_TextChanged(sender As Object, e As EventArgs) Handles txtTagID.TextChanged
         ' A new tag makes the earlier condition list and picked code stale, so both are reloaded
         ' or cleared here.
-        rdbPos_CheckedChanged(rdbPos1, EventArgs.Empty)
+        rdbPos_CheckedChanged(If(Me.rdbPos1.Checked = True, Me.rdbPos1, Me.rdbPos2), EventArgs.Empty)
     End Sub
 
     Private Sub rdbPos_CheckedChanged(sender As Object, e As EventArgs) Handles rdbPos1.CheckedChanged, rdbPos2.CheckedChanged
@@ -118,9 +119,10 @@ Public NotInheritable Class FrmListIndSrl
     Private Sub txtValue1_Enter(sender As Object, e As EventArgs) Handles txtValue1.Enter
         If Me.txtTagID.Text.Trim.Length <> 3 Then Return
         ' Position goes in as "1" or "2" and is matched against indicatorno.
-        Dim lstValue As List(Of String) = getIndicator(txtTagID.Text, If(rdbPos1.Checked = True, "1", "2"))
+        Dim lstValue As List(Of String) = getIndicator(txtTagID.Text.Trim(), If(rdbPos1.Checked = True, "1", "2"))
         ' Codes from an earlier tag or position must not stay in the menu.
         Me.cmsValue.Items.Clear()
+        If lstValue Is Nothing Then Return
         For Each itm As String In lstValue
             Dim mnu As ToolStripItem = New ToolStripMenuItem
             mnu.Text = itm
