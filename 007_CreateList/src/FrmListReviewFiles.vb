@@ -265,10 +265,12 @@ Public NotInheritable Class FrmListReviewFiles
 
                 Dim frm As New FrmReviewFile(CStr(dgvRvf.Rows(e.RowIndex).Cells("ColRvfID").Value))
                 If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
-                    ' Reloading lists every file again and does not reapply the current type and
-                    ' text filter.
+                    ' Reloading lists every file again, then the current type and text filter is
+                    ' reapplied.
                     Call getReviewFile()
+                    Call tsbRvfSearch_Click(Nothing, System.EventArgs.Empty)
                 End If
+                frm.Dispose()
             Case ColRvfDel.Index
                 If Not member.UserPrivilege.Permission("CRLADMIN") Then
                     If Not member.UserPrivilege.Permission("CRLREVIEWFILEPRIV") Then
