@@ -20,6 +20,7 @@ Public NotInheritable Class FrmReviewFile
     Private rvfExpDelimitChar As String = ControlChars.Tab
     Private picPath As String
     Private userpermission As Boolean
+    Private csvExportOK As Boolean
     Private dtReview As DataTable, dtoutput As DataTable
 
     Sub New(ByVal rvfid As String)
@@ -311,12 +312,17 @@ Public NotInheritable Class FrmReviewFile
                         ' just "a", and on reload the missing columns come back empty.
                         rvfRowValue = rvfRowValue.TrimEnd(ChrW(18))
                         Dim data As Byte() = System.Text.Encoding.UTF8.GetBytes(rvfRowValue)
-                        ' Rows over 4000 UTF-8 bytes keep their first 3997 bytes and get "..."
-                        ' appended. A 5000-byte row is stored as 3997 bytes plus the three dots.
+                        ' Rows over 4000 UTF-8 bytes keep at most their first 3997 bytes, cut at a
+                        ' character boundary, and get "..." appended. A 5000-byte row is stored as
+                        ' at most 3997 bytes plus the three dots.
                         If data.Length > 4000 Then
-                            Dim tmp As Byte() = New Byte(4000) {}
+                            Dim tmp As Byte() = New Byte(3996) {}
                             Array.Copy(data, tmp, 3997)
-                            rvfRowValue = System.Text.Encoding.UTF8.GetString(tmp) & "..."
+                            Dim cut As Integer = 3997
+                            While (data(cut) And &HC0) = &H80
+                                cut -= 1
+                            End While
+                            rvfRowValue = System.Text.Encoding.UTF8.GetString(tmp, 0, cut) & "..."
                         End If
 
                         strSQL = "insert into lib_crlreviewfilerec(rvfrecdata, rvfid) values(:RecData, :RvfID) "
@@ -441,14 +447,18 @@ Public NotInheritable Class FrmReviewFile
                         For Each col As DataColumn In dtReview.Columns
                             rvfRowValue += dtReview.Rows(i).Item(col).ToString & ChrW(18)
                         Next
-                        ' Trim strips the separator from both ends, so a record whose first fields
-                        ' are empty loses those leading fields as well as trailing ones.
-                        rvfRowValue = rvfRowValue.Trim(ChrW(18))
+                        ' TrimEnd drops only trailing empty fields, so leading empty fields keep
+                        ' their columns.
+                        rvfRowValue = rvfRowValue.TrimEnd(ChrW(18))
                         Dim data As Byte() = System.Text.Encoding.UTF8.GetBytes(rvfRowValue)
                         If data.Length > 4000 Then
-                            Dim tmp As Byte() = New Byte(4000) {}
+                            Dim tmp As Byte() = New Byte(3996) {}
                             Array.Copy(data, tmp, 3997)
-                            rvfRowValue = System.Text.Encoding.UTF8.GetString(tmp) & "..."
+                            Dim cut As Integer = 3997
+                            While (data(cut) And &HC0) = &H80
+                                cut -= 1
+                            End While
+                            rvfRowValue = System.Text.Encoding.UTF8.GetString(tmp, 0, cut) & "..."
                         End If
 
                         strSQL = "insert into lib_crlreviewfilerec(rvfrecdata, rvfid) values(:RecData, :RvfID) "
@@ -660,10 +670,11 @@ Public NotInheritable Class FrmReviewFile
     Private Sub ExportCSV(ByVal sender As Object, ByVal e As LoadingEventArgs)
         e.Result = False
         e.Window.ProgressStyle = ProgressBarStyle.Marquee
-        ' ExportCSVFile shows its own error messages and returns nothing, so Result is set True
-        ' whether or not the file was written.
+        ' ExportCSVFile shows its own error messages and returns nothing, so Result is taken
+        ' from csvExportOK, which its error handlers clear.
+        csvExportOK = True
         ExportCSVFile(CType(CType(e.Arguments, List(Of Object))(0).ToString, String))
-        e.Result = True
+        e.Result = csvExportOK
     End Sub
 
     Public Function ExportEXCELFile(ByVal expFilename As String) As Boolean
@@ -748,11 +759,13 @@ Public NotInheritable Class FrmReviewFile
                     sw.Flush()
                 Catch ex As Exception
                     MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "11", formID, 13, "2") & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    csvExportOK = False
                 Finally
                 End Try
             End Using
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "11", formID, 13, "1") & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            csvExportOK = False
         End Try
     End Sub
 End Class
