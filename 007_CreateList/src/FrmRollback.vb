@@ -54,7 +54,9 @@ Public Class FrmRollback
         If e.ColumnIndex = dgvRbRecords.Columns(colData.Name).Index Then
             e.PaintBackground(e.ClipBounds, True)
             e.Graphics.TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit
-            e.Graphics.DrawString(e.FormattedValue.ToString, e.CellStyle.Font, New SolidBrush(e.CellStyle.ForeColor), e.CellBounds)
+            Using textBrush As New SolidBrush(e.CellStyle.ForeColor)
+                e.Graphics.DrawString(e.FormattedValue.ToString, e.CellStyle.Font, textBrush, e.CellBounds)
+            End Using
             e.Handled = True
         End If
     End Sub
@@ -193,6 +195,8 @@ Public Class FrmRollback
         If tstfieldSearch.Text.Trim = "" Then
             For Each row As DataGridViewRow In dgvGBTransac.Rows
                 row.Visible = True
+                k += 1
+                row.Cells("ColNo").Value = k
             Next
         Else
             For Each gridRow As DataGridViewRow In dgvGBTransac.Rows
