@@ -27,9 +27,11 @@ Public NotInheritable Class FrmRvfSetCharExp
             Case rbtTab.Checked
                 Me.DelimitChar = Microsoft.VisualBasic.vbTab
             Case Else
-                ' Trimming turns a space delimiter into an empty string, and that is saved. The
-                ' text may also be longer than one character.
+                ' A delimiter of only spaces is kept as entered, and an empty box falls back to tab.
+                ' The text may also be longer than one character.
                 Me.DelimitChar = txtOtherChr.Text.Trim
+                If Me.DelimitChar.Length = 0 Then Me.DelimitChar = txtOtherChr.Text
+                If Me.DelimitChar.Length = 0 Then Me.DelimitChar = Microsoft.VisualBasic.vbTab
         End Select
         SaveSetting("belsavik3_0", "setting", "rvfdelimitchar", Me.DelimitChar)
         Me.DialogResult = Windows.Forms.DialogResult.OK
