@@ -367,6 +367,8 @@ Public Class FrmCirDD
         'remove จน record = 0
         dgvDDList.Rows.Clear()
         dgvHistory.Rows.Clear()
+        dtHistory = Nothing
+        rowCount = 0
 
     End Sub
 
