@@ -330,6 +330,7 @@ Partial Public Class FrmCirDoc
         Dim psize As New Printing.PaperSize()
         psize.RawKind = Printing.PaperKind.A4
         ps.PaperSize = psize
+        Me.ReportViewer1.SetPageSettings(ps)
 
         Me.ReportViewer1.SetDisplayMode(DisplayMode.PrintLayout)
         Me.ReportViewer1.RefreshReport()
@@ -373,6 +374,7 @@ Partial Public Class FrmCirDoc
         Dim psize As New Printing.PaperSize()
         psize.RawKind = Printing.PaperKind.A4
         ps.PaperSize = psize
+        Me.ReportViewer1.SetPageSettings(ps)
 
         Me.ReportViewer1.SetDisplayMode(DisplayMode.PrintLayout)
         Me.ReportViewer1.RefreshReport()
@@ -411,6 +413,7 @@ Partial Public Class FrmCirDoc
         Else
             Me.ReportViewer1.LocalReport.ReportPath = My.Application.Info.DirectoryPath & "\Circulation\Document\rptdocumentdelivery.rdlc"
         End If
+        RemoveHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
         AddHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
         Me.ReportViewer1.LocalReport.DataSources.Clear()
         Me.ReportViewer1.LocalReport.EnableExternalImages = True
@@ -453,6 +456,7 @@ Partial Public Class FrmCirDoc
             dt.Rows.Add(dr)
         Next
         Me.ReportViewer1.LocalReport.ReportPath = My.Application.Info.DirectoryPath & "\Circulation\Document\rptDDbyLocation.rdlc"
+        RemoveHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
         AddHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
         Me.ReportViewer1.LocalReport.DataSources.Clear()
         Me.ReportViewer1.LocalReport.EnableExternalImages = True
@@ -469,6 +473,7 @@ Partial Public Class FrmCirDoc
         Dim psize As New Printing.PaperSize()
         psize.RawKind = Printing.PaperKind.A4
         ps.PaperSize = psize
+        Me.ReportViewer1.SetPageSettings(ps)
 
         Me.ReportViewer1.SetDisplayMode(DisplayMode.PrintLayout)
         Me.ReportViewer1.RefreshReport()
@@ -491,6 +496,7 @@ Partial Public Class FrmCirDoc
             dt.Rows.Add(dr)
         Next
         Me.ReportViewer1.LocalReport.ReportPath = My.Application.Info.DirectoryPath & "\Circulation\Document\rptDDList.rdlc"
+        RemoveHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
         AddHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
         Me.ReportViewer1.LocalReport.DataSources.Clear()
         Me.ReportViewer1.LocalReport.EnableExternalImages = True
@@ -505,6 +511,7 @@ Partial Public Class FrmCirDoc
         Dim psize As New Printing.PaperSize()
         psize.RawKind = Printing.PaperKind.A4
         ps.PaperSize = psize
+        Me.ReportViewer1.SetPageSettings(ps)
 
         Me.ReportViewer1.SetDisplayMode(DisplayMode.PrintLayout)
         Me.ReportViewer1.RefreshReport()
@@ -538,6 +545,7 @@ Partial Public Class FrmCirDoc
             dtChk.Rows.Add(dr)
         Next
         Me.ReportViewer1.LocalReport.ReportPath = My.Application.Info.DirectoryPath & "\Circulation\Document\rptReturnList.rdlc"
+        RemoveHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
         AddHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
         Me.ReportViewer1.LocalReport.DataSources.Clear()
         Me.ReportViewer1.LocalReport.EnableExternalImages = True
@@ -571,6 +579,7 @@ Partial Public Class FrmCirDoc
             dt.Rows.Add(dr)
         Next
         Me.ReportViewer1.LocalReport.ReportPath = My.Application.Info.DirectoryPath & "\Circulation\Document\rptintransit.rdlc"
+        RemoveHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
         AddHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
         Me.ReportViewer1.LocalReport.DataSources.Clear()
         Me.ReportViewer1.LocalReport.EnableExternalImages = True
@@ -588,6 +597,7 @@ Partial Public Class FrmCirDoc
         Dim dt As DataTable = ds.Tables("dtrd")
         Me.ReportViewer1.LocalReport.ReportPath = My.Application.Info.DirectoryPath & "\Circulation\Document\rptDeliver.rdlc"
 
+        RemoveHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
         AddHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
         Me.ReportViewer1.LocalReport.DataSources.Clear()
         Me.ReportViewer1.LocalReport.EnableExternalImages = True
