@@ -117,6 +117,17 @@ Public Class CirJobTests
     End Sub
 
     <Fact>
+    Public Sub CheckingInAnItemOnTimeLeavesThePatronUnblocked()
+        Dim cirid = Lend("6001-2", "2001", 3, 4)
+        db.Execute("delete from lib_ptblock where userid = 2001")
+        Dim form = Session.OpenFromMenu(menu, "mnuCheckIN")
+        Ask("OK", Sub() Enter(form, "txtbarcode", "CIR0002"))
+        Assert.NotEqual("", Scalar("select returndate from lib_circulation where cirid = :c", New SQLParam(":c", cirid)))
+        Assert.Equal("0", Scalar("select count(*) from lib_ptblock where userid = 2001 and blockid = 3"))
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub BookDropReturnsOnThePickedDay()
         Dim cirid = Lend("6003-1", "1002", 10, 2)
         Dim form = Session.OpenFromMenu(menu, "mnuBookDrop")
@@ -358,6 +369,23 @@ Public Class CirJobTests
         Dim saved = IO.Path.Combine(folder, "result.xls")
         Ask("No", Sub() Raise(import, "tsbSaveImportResult_Click", Nothing, EventArgs.Empty), saved)
         Session.WaitFor(Function() IO.File.Exists(saved))
+        import.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AnOfflineLoanOfAnItemOnLoanIsImportedAsARenewal()
+        Dim cirid = Lend("6001-2", "1001", 3, 4)
+        Dim folder = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Global.Circulation.FrmCirOffLine).Assembly.Location), "DbOffline")
+        IO.Directory.CreateDirectory(folder)
+        For Each f In IO.Directory.GetFiles(folder) : IO.File.Delete(f) : Next
+        Dim offline = Session.OpenFromMenu(menu, "mnuCirOffline")
+        Enter(offline, "txtPatronID", "P1001")
+        Enter(offline, "txtBarcode", "CIR0002")
+        offline.Close()
+        Dim import = Session.OpenFromMenu(menu, "mnuCirImport")
+        Ask("Yes", Sub() Raise(import, "tsbImport_Click", Nothing, EventArgs.Empty))
+        Assert.NotEqual("", Scalar("select returndate from lib_circulation where cirid = :c", New SQLParam(":c", cirid)))
+        Assert.Equal("1", Scalar("select count(*) from lib_circulation where itemid = '6001-2' and userid = 1001 and returndate is null"))
         import.Close()
     End Sub
 
