@@ -29,9 +29,9 @@ Public Class FrmCirDD
     Public Overrides Sub Refresh()
         If Not (BelsaVik.Member.UserPrivilege.Permission("CIRPRIVFLAG") OrElse BelsaVik.Member.UserPrivilege.Permission("BORPRIVFLAG")) Then
             MessageBox.Show(Me.getMessage("คุณไม่มีสิทธิทำรายการยืม"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            ' BeginInvoke defers the close until the message loop runs, so the rest of Refresh
-            ' still executes first.
+            ' BeginInvoke defers the close until the message loop runs; Refresh stops here.
             Me.BeginInvoke(New MethodInvoker(AddressOf unloadMe))
+            Exit Sub
         End If
         ' Each Refresh replaces the patron panel with a new UscPatron. ClearData writes into
         ' objUcPatron, so this must run before any clear or patron load.
