@@ -274,7 +274,7 @@ Partial Public Class FrmCirReturn
                     MessageBox.Show(getMessage("โปรดเลือกรายการที่ต้องการจ่ายค่าปรับ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     btnNormalPay.Enabled = True
                     Exit Sub
-                ElseIf txtamountpay.Text = "" OrElse CType(txtamountpay.Text, Integer) = 0 Then
+                ElseIf txtamountpay.Text = "" OrElse CDbl(txtamountpay.Text) = 0 Then
                     MessageBox.Show(getMessage("โปรดระบุเลือกรายการที่ต้องการจ่ายค่าปรับ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     btnNormalPay.Enabled = True
                     txtamountpay.Select()
@@ -288,7 +288,7 @@ Partial Public Class FrmCirReturn
                     dic.Add(row.Cells("ColPatronpayFinID").Value.ToString, row.Cells("ColPatronpayItemfine").Value.ToString)
                 Next
                 ' The lump sum may not exceed the total outstanding fine shown in txtrfine.
-                If txtamountpay.Text = "" OrElse CType(txtamountpay.Text, Integer) = 0 Then
+                If txtamountpay.Text = "" OrElse CDbl(txtamountpay.Text) = 0 Then
                     MessageBox.Show(getMessage("โปรดระบุจำนวนเงินให้ถูกต้อง"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     txtamountpay.Focus()
                     txtamountpay.Select()
