@@ -191,6 +191,30 @@ Public Class CirJobTests
     End Sub
 
     <Fact>
+    Public Sub AReturnFinePaidFromTooSmallADepositOffersATopUp()
+        Dim cirid = Lend("6001-2", "1002", 10, -2)
+        Dim deposit = Scalar("select currentdeposit from lib_ptuser where userid = 1002")
+        db.Execute("update lib_ptuser set currentdeposit = 5 where userid = 1002")
+        Try
+            Dim ret = Session.OpenFromMenu(menu, "mnuCheckIN")
+            Ask("OK", Sub() Enter(ret, "txtbarcode", "CIR0002"))
+            Dim pay = Ctl(Of ComboBox)(ret, "cbopaymenttyper")
+            pay.SelectedIndex = Enumerable.Range(0, pay.Items.Count).First(Function(i) CType(pay.Items(i), DataRowView)("cpid").ToString = "2")
+            Ctl(Of CheckBox)(ret, "chkreturnfine").Checked = True
+            ' The fine of 10 is more than the deposit of 5, so a top-up is offered first (its screen is closed unused).
+            Dim asked = AskWithDialog(Of Form)(Sub(f)
+                                                   If f.GetType.FullName.Contains("CommonDialog") Then f.AcceptButton.PerformClick()
+                                                   If f.GetType.Name = "FrmPTRefill" Then f.Close()
+                                               End Sub, "Yes", Sub() Raise(ret, "btnAllPay_Click", Nothing, EventArgs.Empty))
+            Assert.Contains(asked, Function(m) m.StartsWith("เงินประกันคงเหลือไม่เพียงพอ"))
+            Assert.DoesNotContain(asked, Function(m) m.StartsWith("03."))
+            ret.Close()
+        Finally
+            db.Execute("update lib_ptuser set currentdeposit = :d where userid = 1002", New SQLParam(":d", deposit))
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AHeldItemWaitsForItsPatronWhenReturned()
         Lend("6002-1", "1001", 5, 2)
         Dim form = Session.OpenFromMenu(menu, "mnuHold")
