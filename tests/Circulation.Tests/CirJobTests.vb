@@ -617,6 +617,22 @@ Public Class CirJobTests
     End Sub
 
     <Fact>
+    Public Sub APointWithNoDeliveryTimesLeavesTheOtherPointsListed()
+        db.Execute("insert into lib_ddlocation (ddlocationid, ddlocationname) values (9, 'No times')")
+        Try
+            Dim group As New DataTable
+            group.Columns.Add("ddreqid") : group.Columns.Add("ddlocationid") : group.Columns.Add("SVTIMEVALUE")
+            group.Rows.Add("1", "9", "") : group.Rows.Add("2", "1", "")
+            Dim form As New Global.Circulation.FrmDDSelectTimesSend(group)
+            Assert.Empty(Ask("OK", Sub() form.Refresh()))
+            Assert.Equal(2, Ctl(Of DataGridView)(form, "dgvSenddate").Rows.Count)
+            form.Dispose()
+        Finally
+            db.Execute("delete from lib_ddlocation where ddlocationid = 9")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub OverduePatronsAreWarnedByLetterAndMail()
         Lend("6001-1", "1001", 12, -5)
         Dim form = Session.OpenFromMenu(menu, "mnuCirWarnOverdue")
@@ -693,6 +709,14 @@ Public Class CirJobTests
         Assert.Equal("บันทึกไฟล์เรียบร้อยแล้ว", Ask("OK", Sub() Raise(form, "tsbexportpdf_Click", Nothing, EventArgs.Empty)).Single)
         Assert.True(IO.File.Exists(IO.Path.Combine(folder, "P1001.pdf")))
         form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AMailSentWithoutASubjectStillNeedsItsBody()
+        Dim form As New Global.Circulation.FrmCirSendmail With {.mailto = "p1001@example.org", .subject = "", .Body = "", .sender = "library@example.org"}
+        form.Refresh()
+        Assert.Contains("โปรดระบุเนื้อหา", Ask("Yes", Sub() Raise(form, "btnSend_Click", Nothing, EventArgs.Empty)))
+        form.Dispose()
     End Sub
 
     ''' <summary>The seeded delivery request RD690001 (P1001 borrows CIR0007 and has CIR0008 copied, at a point) as the web catalogue sent it.</summary>
