@@ -117,10 +117,10 @@ Public Class FrmDDSelectTimesSendAdd
             Dim tmpdate As String() = dgvSenddate.CurrentRow.Cells("coldateval").Value.ToString.Split(" ")
             ddsenddate = tmpdate(0)
             ddsendtime = tmpdate(1)
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", FormID, 5, "1") & vbCrLf & ex.Message)
         End Try
-        Me.DialogResult = System.Windows.Forms.DialogResult.OK
     End Sub
 
     Private Sub btnSearch_Click(sender As Object, e As EventArgs) Handles btnSearch.Click
