@@ -37,6 +37,7 @@ Public Class NDDUtil
             Sql &= " order by districtname"
             GetDistrict = db.GetRows(Sql, args.ToArray)
             If db.GetError <> "" Then
+                GetDistrict = Nothing
             End If
         Catch ex As Exception
         End Try
@@ -56,6 +57,7 @@ Public Class NDDUtil
             Sql &= " order by DDPOINTNAME"
             GetDDPoint = db.GetRows(Sql, args.ToArray)
             If db.GetError <> "" Then
+                GetDDPoint = Nothing
             End If
         Catch ex As Exception
         End Try
@@ -76,6 +78,7 @@ Public Class NDDUtil
             Sql &= " order by LOGISTICCOMPNAME"
             GetLogisticCompany = db.GetRows(Sql, args.ToArray)
             If db.GetError <> "" Then
+                GetLogisticCompany = Nothing
             End If
         Catch ex As Exception
         End Try
