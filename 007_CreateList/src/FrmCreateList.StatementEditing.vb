@@ -231,6 +231,7 @@ Partial Public NotInheritable Class FrmCreateList
                 ' own, the condition falls back to "=" and the second value is cleared and greyed.
                 If Not dtAllCond.Any(Function(Cond) Cond.fieldID = SelectedField.fieldID) Then
                     dgvStatement.CurrentRow.Cells(ColCond.Name).Value = "="
+                    dgvStatement.CurrentRow.Cells(ColCond.Name).Tag = (From Cond In dtAllCond Where Cond.condSymbol = "=" Select Cond.condID).ElementAtOrDefault(0)
                     dgvStatement.CurrentRow.Cells(ColValue2.Name).Value = ""
                     dgvStatement.CurrentRow.Cells(ColValue2.Name).Style.BackColor = Color.LightGray
                 End If
