@@ -282,6 +282,7 @@ Public NotInheritable Class FrmListReviewFiles
                 If MessageBox.Show("ท่านต้องการลบรายการ """ & CStr(dgvRvf.Rows(e.RowIndex).Cells("ColRvfName").Value) & """ ใช่หรือไม่", "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     If deleteReviewFile(CStr(dgvRvf.Rows(e.RowIndex).Cells("ColRvfID").Value)) Then
                         Call getReviewFile()
+                        Call tsbRvfSearch_Click(Nothing, System.EventArgs.Empty)
                     End If
                 End If
         End Select
