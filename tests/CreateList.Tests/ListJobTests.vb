@@ -341,4 +341,68 @@ Public Class ListJobTests
         Assert.Equal(CInt(Scalar("select count(*) from lib_ptuser where pttypeid=1")), Session.Find(Of DataGridView)(frm, "dgvRecord").Rows.Count)
         frm.Close()
     End Sub
+    <Fact>
+    Public Sub T01_ASubfieldConditionAfterATitleConditionInTheSameGroupNarrowsTheList()
+        Dim word As String = "Sg" & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim bibs = TitledBibs(word)
+        Dim frm = NewTitleList("two")
+        Dim grid = Session.Find(Of DataGridView)(frm, "dgvStatement")
+        Session.Raise(frm, "tsbStatement_Click", Nothing, EventArgs.Empty)
+        Choose(frm, 1, "ColBoolean", "cmsBool_ItemClicked", "and")
+        grid.CurrentCell = grid.Rows(1).Cells("ColField")
+        Application.DoEvents()
+        ' And 245 $a begins with the word, in the same group as the title.
+        Filling(Of FrmListSubfield)(Sub(d)
+                                        Session.Find(Of TextBox)(d, "txtTagID").Text = "245"
+                                        Dim subfields = Session.Find(Of ComboBox)(d, "cmbSubfield")
+                                        subfields.SelectedIndex = subfields.Items.Cast(Of DataRowView).ToList.FindIndex(Function(r) CStr(r("description")).StartsWith("a "))
+                                        Session.Find(Of ComboBox)(d, "cmbCondition").SelectedItem = "begins with"
+                                        Session.Find(Of TextBox)(d, "txtValue1").Text = word
+                                        Session.Raise(d, "btnOK_Click", Nothing, EventArgs.Empty)
+                                    End Sub,
+                                    Sub() Session.Raise(frm, "cmsField_ItemClicked", Nothing, New ToolStripItemClickedEventArgs(New ToolStripMenuItem("เขตข้อมูลย่อย") With {.Tag = "#Sub"})))
+        Session.Answering("OK", Sub() Session.Raise(frm, "tsbStmView_Click", Nothing, EventArgs.Empty))
+        Dim found = Session.Find(Of DataGridView)(frm, "dgvRecord").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(CType(r.DataBoundItem, DataRowView)(0)))
+        Assert.Equal({bibs(1)}, found)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub T01_ATitleBetweenTwoValuesTakesItsSecondValue()
+        Dim word As String = "Bw" & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim bibs = TitledBibs(word)
+        Dim frm = NewTitleList(word & " o")
+        Choose(frm, 0, "ColCond", "cmsCond_ItemClicked", "between", 7S)
+        ' Starting to edit the second value looks up the chosen condition.
+        Dim grid = Session.Find(Of DataGridView)(frm, "dgvStatement")
+        grid.CurrentCell = grid.Rows(0).Cells("ColValue2")
+        Session.Raise(frm, "dgvStatement_EditingControlShowing", grid, New DataGridViewEditingControlShowingEventArgs(New DataGridViewTextBoxEditingControl With {.EditingControlDataGridView = grid}, New DataGridViewCellStyle))
+        Assert.False(grid.Rows(0).Cells("ColValue2").ReadOnly)
+        grid.EndEdit()
+        grid.Rows(0).Cells("ColValue2").Value = word & " p"
+        Session.Raise(frm, "tsbStmView_Click", Nothing, EventArgs.Empty)
+        Dim found = Session.Find(Of DataGridView)(frm, "dgvRecord").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(CType(r.DataBoundItem, DataRowView)(0)))
+        Assert.Equal({bibs(0)}, found)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub T03_TheReviewFileTabListsTheUsersPrivateFileUnderItsTypeOnly()
+        Dim word As String = "Pv" & Guid.NewGuid.ToString("N").Substring(0, 6)
+        TitledBibs(word)
+        Dim rvfid = SavedReviewFile(word)(1)
+        db.Execute("update lib_crlreviewfile set rvfprivacy=0 where rvfid=:r", New SQLParam(":r", rvfid))
+        Dim form = Session.OpenFromMenu(New FrmMenu(False), "mnuGlobalUpdate")
+        Dim search = Session.Find(Of Form)(form, "FrmGBSearchRvf")
+        Dim types = Session.Find(Of ToolStrip)(search, "tscRvf").Items.OfType(Of ToolStripComboBox).First
+        Dim files = Session.Find(Of DataGridView)(search, "dgvRvf")
+        Dim listed = Function(typeid As Integer)
+                         types.ComboBox.SelectedValue = types.ComboBox.Items.Cast(Of DataRowView).First(Function(r) CInt(r("typeid")) = typeid)("typeid")
+                         Return files.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells("ColRvfID").Value) = rvfid)
+                     End Function
+        Assert.True(listed(1))
+        db.Execute("update lib_crlreviewfile set rvfprivacy=1 where rvfid=:r", New SQLParam(":r", rvfid))
+        Assert.False(listed(4))
+        form.Close()
+    End Sub
 End Class
