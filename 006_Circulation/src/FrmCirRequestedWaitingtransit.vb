@@ -297,7 +297,7 @@ Public Class FrmCirRequestedWaitingtransit : Inherits BelsaVik._inheritForm : Im
                        " u.barcode patroncode, b.title,c.itemclassname, cl.collectionname, "
         If LocalSettings.Default.SysCulture.ToString() = "en" Then
             strSQL &= " d.locationnameeng As locationname,"
-            strSQL &= " nvl(m.fnameeng || ' ' || m.lnameeng , m.fnamethai || ' ' || m.lnamethai )as Patronname ,"
+            strSQL &= " nvl(trim(m.fnameeng || ' ' || m.lnameeng) , trim(m.fnamethai || ' ' || m.lnamethai) )as Patronname ,"
             strSQL &= " s.itemstatusname As itemstatusname "
         Else
             strSQL &= " d.locationnamethai as locationname, "
