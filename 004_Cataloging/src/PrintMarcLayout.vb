@@ -1,5 +1,6 @@
 Imports System.Runtime.CompilerServices
 Imports System.Xml.Linq
+Imports System.Globalization
 
 
 Public Class PrintMarcLayout
@@ -31,16 +32,16 @@ Public Class PrintMarcLayout
         Dim xn As XElement = findFirstNode(xdoc, "Page", "")
         ' PaperSize gives the portrait dimensions, so landscape swaps height and width.
         If printDoc.DefaultPageSettings.Landscape Then
-            setNodeProperty(xn, "PageHeight", pageWidth & "cm")
-            setNodeProperty(xn, "PageWidth", pageHeight & "cm")
+            setNodeProperty(xn, "PageHeight", pageWidth.ToString(CultureInfo.InvariantCulture) & "cm")
+            setNodeProperty(xn, "PageWidth", pageHeight.ToString(CultureInfo.InvariantCulture) & "cm")
         Else
-            setNodeProperty(xn, "PageHeight", pageHeight & "cm")
-            setNodeProperty(xn, "PageWidth", pageWidth & "cm")
+            setNodeProperty(xn, "PageHeight", pageHeight.ToString(CultureInfo.InvariantCulture) & "cm")
+            setNodeProperty(xn, "PageWidth", pageWidth.ToString(CultureInfo.InvariantCulture) & "cm")
         End If
-        setNodeProperty(xn, "LeftMargin", leftMargin & "cm")
-        setNodeProperty(xn, "RightMargin", rightMargin & "cm")
-        setNodeProperty(xn, "TopMargin", topMargin & "cm")
-        setNodeProperty(xn, "BottomMargin", bottomMargin & "cm")
+        setNodeProperty(xn, "LeftMargin", leftMargin.ToString(CultureInfo.InvariantCulture) & "cm")
+        setNodeProperty(xn, "RightMargin", rightMargin.ToString(CultureInfo.InvariantCulture) & "cm")
+        setNodeProperty(xn, "TopMargin", topMargin.ToString(CultureInfo.InvariantCulture) & "cm")
+        setNodeProperty(xn, "BottomMargin", bottomMargin.ToString(CultureInfo.InvariantCulture) & "cm")
 
         ' Every Tablix needs a Name attribute, and Tablix1 must exist with at least four
         ' TablixColumn elements, or this throws.
@@ -49,19 +50,20 @@ Public Class PrintMarcLayout
         ' width(3) has indices 0 to 3, and index 3 stays 0, so Sum adds only the first three
         ' columns.
         Dim width(3) As Double
-        width(0) = CDbl(getNodeProperty(listCollection(0), "Width", "0").Replace("cm", ""))
-        width(1) = CDbl(getNodeProperty(listCollection(1), "Width", "0").Replace("cm", ""))
-        width(2) = CDbl(getNodeProperty(listCollection(2), "Width", "0").Replace("cm", ""))
+        width(0) = Double.Parse(getNodeProperty(listCollection(0), "Width", "0").Replace("cm", ""), CultureInfo.InvariantCulture)
+        width(1) = Double.Parse(getNodeProperty(listCollection(1), "Width", "0").Replace("cm", ""), CultureInfo.InvariantCulture)
+        width(2) = Double.Parse(getNodeProperty(listCollection(2), "Width", "0").Replace("cm", ""), CultureInfo.InvariantCulture)
         ' The last column takes the leftover width, for example 21.59 - 2.54 - 2.54 - 10 - 0.1 =
-        ' 6.41 cm. Widths must be stored in cm for CDbl to parse them.
-        setNodeProperty(listCollection(3), "Width", If(printDoc.DefaultPageSettings.Landscape, pageHeight, pageWidth) - leftMargin - rightMargin - width.Sum - 0.1 & "cm")
+        ' 6.41 cm. Widths must be stored in cm to be parsed.
+        setNodeProperty(listCollection(3), "Width", (If(printDoc.DefaultPageSettings.Landscape, pageHeight, pageWidth) - leftMargin - rightMargin - width.Sum - 0.1).ToString(CultureInfo.InvariantCulture) & "cm")
 
         changeVersion(xdoc)
 
-        ' A failed save is dropped silently, so the file keeps its previous layout.
+        ' A failed save is passed on to the caller, and the file keeps its previous layout.
         Try
             xdoc.Save(rdlcName)
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 End Class
