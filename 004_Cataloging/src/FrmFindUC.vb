@@ -91,11 +91,10 @@ Public NotInheritable Class FrmFindUC
 
             Dim pstr As String = ""
             Dim cuReg As RegistryKey
-            Dim newEP As New System.ServiceModel.EndpointAddress(ucaddress)
-
-            Dim myWebrequest As System.Net.WebRequest = System.Net.WebRequest.Create(newEP.ToString)
             Dim myResponse As System.Net.WebResponse
             Try
+                Dim newEP As New System.ServiceModel.EndpointAddress(ucaddress)
+                Dim myWebrequest As System.Net.WebRequest = System.Net.WebRequest.Create(newEP.ToString)
 
                 If useproxy Then
                     pstr = ""

@@ -129,8 +129,9 @@ Public NotInheritable Class FrmViewMarc
 
     Private Function getBibUC(bibid As String) As String
         Dim u = BelsaVik.Parameters.getParam("UnionCatalog")
-        Dim e As New System.ServiceModel.EndpointAddress(u)
+        Dim e As System.ServiceModel.EndpointAddress
         Try
+            e = New System.ServiceModel.EndpointAddress(u)
             ' This request only checks that the address answers; on failure it shows the message
             ' and returns "", so no tab is added.
             Dim myWebRequest As System.Net.WebRequest = System.Net.WebRequest.Create(e.ToString) ' url is the string address of the web site
