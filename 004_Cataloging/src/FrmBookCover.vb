@@ -106,6 +106,7 @@ Public NotInheritable Class FrmBookCover
                                                           ' The fixed slots are reloaded instead.
                                                           If success = False AndAlso removeUnsuccess = True Then
                                                               Me.FlowLayoutPanel1.Controls.Remove(wbs)
+                                                              wbs.Dispose()
                                                           Else
                                                               Dim img As New BelsaVik.ImageOnBrowser
                                                               Dim NoImageUrl As String = My.Application.Info.DirectoryPath.Replace(" ", "%20") & "/NoImageBook.png"
@@ -134,6 +135,7 @@ Public NotInheritable Class FrmBookCover
         Else
             If removeUnsuccess = True Then
                 Me.FlowLayoutPanel1.Controls.Remove(wbs)
+                wbs.Dispose()
             End If
         End If
     End Sub
@@ -195,6 +197,7 @@ Public NotInheritable Class FrmBookCover
         ' the names in this panel.
         If wbs.Name.StartsWith("wbsTC") AndAlso Me.FlowLayoutPanel1.Controls.Count > 1 Then
             Me.FlowLayoutPanel1.Controls.Remove(wbs)
+            wbs.Dispose()
         Else
             Dim img As New BelsaVik.ImageOnBrowser
             Dim NoImageUrl As String = My.Application.Info.DirectoryPath.Replace(" ", "%20") & "/NoImageBook.png"

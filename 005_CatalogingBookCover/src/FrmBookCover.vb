@@ -88,6 +88,7 @@ Public NotInheritable Class FrmBookCover
                                                        If (Not success) Then MessageBox.Show(String.Format("ไม่สามารถอัพโหลดไฟล์ " & vbCrLf & "{0}" & vbCrLf & " ได้", message.Replace("|", vbCrLf)), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                                                        If Not success AndAlso removeUnsuccess Then
                                                            FlowLayoutPanel1.Controls.Remove(wbs)
+                                                           wbs.Dispose()
                                                        Else
                                                            Dim srcUrl As String = dwnUrl & "/" & _bibno & "/" & _bibno & "-" & wbs.Name.Replace("wbs", "").ToLower & "-t.gif"
                                                            Dim br As Action(Of WebBrowser, Boolean) = AddressOf Me.browseAndUpload
