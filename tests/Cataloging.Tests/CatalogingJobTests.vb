@@ -112,6 +112,19 @@ Public Class CatalogingJobTests
     End Sub
 
     <Fact>
+    Public Sub C02_ItemIdSearchCountsItsRecordInTheFacets()
+        Dim bibid As String = NewRecord("เลขตัวเล่ม " & Guid.NewGuid.ToString("N").Substring(0, 6))
+        db.Execute("insert into lib_item (itemid, barcode, bibid, locationid) values (:i, :c, :b, 2)", New SQLParam(":i", "f" & bibid), New SQLParam(":c", "F" & bibid), New SQLParam(":b", bibid))
+        Dim facets As Dictionary(Of Cataloging.SearchFacet.FacetType, List(Of String)) = Nothing
+        Dim search As New Cataloging.SearchBasic(Nothing, Nothing, Nothing, 20)
+        AddHandler search.facetLoadCompleted, Sub(v) facets = v
+        search.AddCommand("f" & bibid, BelsaVik.SearchFrom.searchItemID, "0")
+        search.Search(1)
+        Session.WaitFor(Function() facets IsNot Nothing)
+        Assert.Equal({"BR - ห้องสมุดสาขา (1)"}, facets(Cataloging.SearchFacet.FacetType.Location))
+    End Sub
+
+    <Fact>
     Public Sub C02_HeadingOpensToItsTitlesAndSearchesAgainOrWithoutAKey()
         Dim key As String = Guid.NewGuid.ToString("N").Substring(0, 6)
         NewRecord("หัวเรื่อง " & key)
@@ -185,6 +198,13 @@ Public Class CatalogingJobTests
         Assert.Contains(Session.Answering("OK", Sub() Run(editor, "mnuEditor_MenuSaveRecord")), Function(m) m.Contains("245"))
         Assert.False(CType(editor, BelsaVik.ItfMarcEditor).SaveCompleted)
         editor.Close()
+    End Sub
+
+    <Fact>
+    Public Sub C03_RdaViewOpensARecordThatHasItsContentTypeButNoRdaMark()
+        Dim f As New Cataloging.FrmViewRDA(MarcRecord.Build("00000nam a2200000 a 4500", "001b00000011", "24510$aอาร์ดีเอ", "336  $atext$2rdacontent"))
+        Assert.Single(Cataloging.MARCConverter.MARC2Dictionary(f.getMARC)("336"))
+        f.Dispose()
     End Sub
 
     <Fact>

@@ -23,6 +23,12 @@ Public Class MarcXmlTests
     End Sub
 
     <Fact>
+    Public Sub RecordWithoutFieldsAfterAnotherKeepsItsOwnLength()
+        Dim empty As String = MarcRecord.Build("00000nam a2200000 a 4500")
+        Assert.Equal({record, empty}, MARCConverter.XML2MARC(MARCConverter.MARC2XML(record & empty, recordTypeType.Bibliographic)))
+    End Sub
+
+    <Fact>
     Public Sub ModsExportImportsBackIntoTheSameFields()
         Dim marcXml As New StringWriter
         Dim ns As New XmlSerializerNamespaces
