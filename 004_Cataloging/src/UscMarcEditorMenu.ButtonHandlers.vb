@@ -75,7 +75,7 @@ Partial Public Class UscMarcEditorMenu
     End Sub
 
     Private Sub btnUCDown_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btnUCDown.Click
-        Dim logon As New FrmInputBox("ระบบสหบรรณานุกรม", "โปรดกรอกชื่อผู้ใช้และรหัสผ่าน")
+        Using logon As New FrmInputBox("ระบบสหบรรณานุกรม", "โปรดกรอกชื่อผู้ใช้และรหัสผ่าน")
         logon.addTextBox("ชื่อผู้ใช้", "", True, AddressOf requireValue, False)
         logon.addTextBox("รหัสผ่าน", "", True, AddressOf requireValue, True)
         If logon.ShowDialog = DialogResult.OK Then
@@ -98,6 +98,7 @@ Partial Public Class UscMarcEditorMenu
                 End If
             End If
         End If
+        End Using
     End Sub
 
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btnPrint.Click
@@ -147,8 +148,9 @@ Partial Public Class UscMarcEditorMenu
     End Sub
 
     Private Sub btnSetting_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btnSetting.Click
-        Dim curform As New FrmPasteConfig
-        curform.ShowDialog()
+        Using curform As New FrmPasteConfig
+            curform.ShowDialog()
+        End Using
     End Sub
 
     Private Sub btnCopy_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btnCopy.Click
@@ -252,10 +254,11 @@ Partial Public Class UscMarcEditorMenu
     End Sub
 
     Private Sub btnSymbol_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btnSymbol.Click
-        Dim frmSymbol As New FrmUnicodeSymbol
-        If frmSymbol.ShowDialog = Windows.Forms.DialogResult.OK Then
-            RaiseEvent MenuInsertSymbol(frmSymbol.getSymbol)
-        End If
+        Using frmSymbol As New FrmUnicodeSymbol
+            If frmSymbol.ShowDialog = Windows.Forms.DialogResult.OK Then
+                RaiseEvent MenuInsertSymbol(frmSymbol.getSymbol)
+            End If
+        End Using
     End Sub
 
     Private Sub btnTemplate_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btnTemplate.Click

@@ -37,15 +37,17 @@ Public Class UscBookCover
     End Sub
     Private Sub showFullCover()
         Dim urlfile = dwnUrl + "/" & _bibno & "/" & _bibno & "-fc-a.jpg"
-        Dim fCover As New FrmFullBookCover(urlfile)
-        fCover.ShowDialog()
+        Using fCover As New FrmFullBookCover(urlfile)
+            fCover.ShowDialog()
+        End Using
     End Sub
 
     Private Sub btnCover_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCover.Click
         If Not _hasBib Then Exit Sub
 
-        Dim fBkC As New FrmBookCover(_bibno)
-        fBkC.ShowDialog()
+        Using fBkC As New FrmBookCover(_bibno)
+            fBkC.ShowDialog()
+        End Using
 
         ' The thumbnail is reloaded after the upload dialog closes, so a new cover shows.
         Dim urlfile = dwnUrl + "/" & _bibno & "/" & _bibno & "-fc-t.gif"
