@@ -36,4 +36,19 @@ Public Class Z3950SearchTests
         Assert.True(copy.StartsWith("b") AndAlso copy <> bibid, String.Join(" | ", asked))
         editor.Close()
     End Sub
+
+    <Fact>
+    Public Sub C04_QuotedTermIsSearched()
+        Dim word As String = "w" & Guid.NewGuid.ToString("N").Substring(0, 9)
+        Assert.True(New BelsaVik.IndexZ39.Service().SpecificUpdate(AddBib("008|  |670101s2567    th            000 0 tha d", "245|10|$aCopy """ & word & """ /")))
+        Dim f As New Cataloging.FrmZSearch("Title", """" & word & """")
+        f.Show()
+        Dim row = Session.Find(Of DataGridView)(f, "dgvSearch").Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColAddress").Value) = "127.0.0.1")
+        row.Cells("ColChk").Value = True
+        Dim search = Session.Find(Of Button)(f, "btnSearch")
+        search.PerformClick()
+        Session.WaitFor(Function() search.Parent.Controls("btnClose").Enabled)
+        Assert.Equal("1/1", CStr(row.Cells("ColCount").Value))
+        f.Close()
+    End Sub
 End Class
