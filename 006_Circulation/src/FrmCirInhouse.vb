@@ -807,8 +807,9 @@ Public Class FrmCirInhouse
     ''' An empty id leaves the form unchanged.
     ''' </summary>
     Private Sub lnkSearchPatron_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkSearchPatron.LinkClicked
-        Patronid = CirItfPatron.LoadSearchUser()
-        If Patronid <> "" Then
+        Dim searchid As String = CirItfPatron.LoadSearchUser()
+        If searchid <> "" Then
+            Patronid = searchid
             txtPatroncode.Text = CirPatron.GetpatronCode(Patronid)
             Dim IsComplete As Boolean = True
             IsComplete = PreparePatron(Patronid)

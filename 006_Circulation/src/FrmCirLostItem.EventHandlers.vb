@@ -149,8 +149,9 @@ Partial Public Class FrmCirLostItem
     End Function
 
     Private Sub lnkSearchPatron_LinkClicked(sender As Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkSearchPatron.LinkClicked
-        Patronid = CirItfPatron.LoadSearchUser
-        If Patronid <> "" Then
+        Dim searchid As String = CirItfPatron.LoadSearchUser
+        If searchid <> "" Then
+            Patronid = searchid
             txtPatroncode.Text = CirPatron.GetpatronCode(Patronid)
             Dim _Ispass As Boolean = True
             _Ispass = PreparePatron(Patronid)

@@ -439,9 +439,10 @@ Partial Public Class FrmCirPatronPay
     End Sub
 
     Private Sub lnkSearchPatron_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkSearchPatron.LinkClicked
-        Patronid = CirItfPatron.LoadSearchUser()
+        Dim searchid As String = CirItfPatron.LoadSearchUser()
         ' An empty id leaves the current patron and grid as they are.
-        If Patronid <> "" Then
+        If searchid <> "" Then
+            Patronid = searchid
             txtPatroncode.Text = CirPatron.GetpatronCode(Patronid)
             Dim _result As Boolean = True
 
