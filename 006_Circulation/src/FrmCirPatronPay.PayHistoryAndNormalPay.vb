@@ -377,6 +377,11 @@ Partial Public Class FrmCirPatronPay
                         CirItfPatron.LoadPatronDeposit(objPatron.rPatronid)
                         objPatron.CurrentDeposit = CirPatron.GetCurrentDeposit(objPatron.rPatronid)
                         objUcPatron.lblcurrentDeposit.Text = objPatron.CurrentDeposit.ToString
+                        If objPatron.CurrentDeposit < CDbl(txtamountPay.Text.Trim) Then
+                            MessageBox.Show(getMessage("โปรดเติมเงินประกัน"))
+                            btnNormalPay.Enabled = True
+                            Exit Sub
+                        End If
                     Else
                         btnNormalPay.Enabled = True
                         Exit Sub
