@@ -539,6 +539,25 @@ Public Class CirJobTests
         form.Close()
     End Sub
 
+    <Fact>
+    Public Sub EnterInTheFeeBoxSettlesABoughtCopyWithoutItsPrice()
+        Dim cirid = Lend("6002-1", "1002", 5, 2)
+        Dim form = Session.OpenFromMenu(menu, "mnuLost")
+        Ask("OK", Sub() Enter(form, "txtPatroncode", "P1002"))
+        Dim grid = Ctl(Of DataGridView)(form, "dgvCheckout")
+        Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("colCheckoutcirid").Value) = cirid)
+        grid.CurrentCell = row.Cells("colInformLost")
+        Ask("Yes", Sub() Raise(form, "dgvCheckout_CellClick", grid, New DataGridViewCellEventArgs(grid.Columns("colInformLost").Index, row.Index)))
+        Application.OpenForms.OfType(Of Global.Circulation.FrmCirDoc).Single.Close()
+        Dim lost = Ctl(Of DataGridView)(form, "dgvlost")
+        lost.CurrentCell = lost.Rows(0).Cells("collostbarcode")
+        Ask("No", Sub() Raise(form, "dgvlost_CellDoubleClick", lost, New DataGridViewCellEventArgs(0, 0)))
+        Ctl(Of RadioButton)(form, "rbtBuy").Checked = True
+        AskPrinting("Yes", Sub() Enter(form, "lbfee", Ctl(Of TextBox)(form, "lbfee").Text))
+        Assert.Equal("50", Scalar("select sum(paymoney) from lib_cirtransac where cirid = :c and invoiceid is not null", New SQLParam(":c", cirid)))
+        form.Close()
+    End Sub
+
     ''' <summary>Ask, while each modal dialog of type T that opens is handled once it has loaded (its Save pressed, say).</summary>
     Private Shared Function AskWithDialog(Of T As Form)(handle As Action(Of T), answer As String, action As Action) As List(Of String)
         Dim seen As New Dictionary(Of Form, Integer)
