@@ -240,6 +240,16 @@ Public Class CirJobTests
     End Sub
 
     <Fact>
+    Public Sub APickupBranchChosenForACopyLeavesTheTitleHoldBranch()
+        Dim form = Session.OpenFromMenu(menu, "mnuHold")
+        Ask("Yes", Sub() Enter(form, "txtPatroncode", "P1002"))
+        Dim bib = Ctl(Of ComboBox)(form, "cbolocationbib").SelectedValue.ToString
+        Ctl(Of ComboBox)(form, "cbolocation").SelectedValue = CDec(If(bib = "1", 2, 1))
+        Assert.Equal(bib, Ctl(Of ComboBox)(form, "cbolocationbib").SelectedValue.ToString)
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub ATitleHoldTakesTheFirstCopyReturned()
         Lend("6001-1", "1001", 5, 2)
         Dim form = Session.OpenFromMenu(menu, "mnuHold")
