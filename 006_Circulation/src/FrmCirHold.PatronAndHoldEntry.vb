@@ -44,6 +44,7 @@ Partial Public Class FrmCirHold
             tsbBibholdDelQ.Enabled = False
         End If
         'ล้าง GroupBox
+        If objUcPatron IsNot Nothing Then objUcPatron.Dispose()
         gbxPatron.Controls.Clear()
         'โหลด UC ผู้ใช้บริการเข้า GroupBox
         objUcPatron = New UscPatron

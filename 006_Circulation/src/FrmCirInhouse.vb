@@ -53,6 +53,7 @@ Public Class FrmCirInhouse
     ''' PreparePatron need this to have run first.
     ''' </summary>
     Public Overrides Sub Refresh()
+        If objUcPatron IsNot Nothing Then objUcPatron.Dispose()
         gbxPatron.Controls.Clear()
         objUcPatron = New UscPatron
         gbxPatron.Controls.Add(objUcPatron)

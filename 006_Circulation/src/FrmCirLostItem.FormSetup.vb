@@ -44,6 +44,7 @@ Partial Public Class FrmCirLostItem
         End If
         ' The panel is emptied and given a new UscPatron each time, so details from an earlier
         ' borrower are not left on screen.
+        If objUcPatron IsNot Nothing Then objUcPatron.Dispose()
         Me.gbxPatron.Controls.Clear()
         objUcPatron = New UscPatron
         Me.gbxPatron.Controls.Add(objUcPatron)
