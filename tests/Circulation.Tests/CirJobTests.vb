@@ -383,6 +383,18 @@ Public Class CirJobTests
     End Sub
 
     <Fact>
+    Public Sub APatronSearchClosedWithoutAChoiceKeepsTheInHousePatron()
+        Reset("6001-2")
+        db.Execute("update lib_inhouseuse set returndate = '25000101' where itemid = '6001-2' and returndate is null")
+        Dim form = Session.OpenFromMenu(menu, "mnuChkOutInhouse")
+        Ask("OK", Sub() Enter(form, "txtPatroncode", "P1001"))
+        AskWithDialog(Of Form)(Sub(f) f.Close(), "OK", Sub() Raise(form, "lnkSearchPatron_LinkClicked", Nothing, New LinkLabelLinkClickedEventArgs(Nothing)))
+        Ask("OK", Sub() Enter(form, "txtBarcode", "CIR0002"))
+        Assert.Equal("1", Scalar("select count(*) from lib_inhouseuse where itemid = '6001-2' and userid = 1001 and returndate is null"))
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub OfflineLoansAreKeptInAFileAndImportedLater()
         Reset("6001-2")
         Dim folder = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Global.Circulation.FrmCirOffLine).Assembly.Location), "DbOffline")
