@@ -135,8 +135,7 @@ Partial Public Class FrmCirLostItem
                     strSQL &= " ,vtcid = :vtcid "
                     strSQL &= " where cirid = :cirid "
                     ' This closes only an open loss record. If the record was already closed, no
-                    ' rows match, ExecuteNonQuery still succeeds, and the statements below still
-                    ' run.
+                    ' rows match and the whole transaction is rolled back.
                     strSQL &= " and closedate is null"
 
                     ' OracleCommand binds parameters by position unless BindByName is set, and it
@@ -158,7 +157,9 @@ Partial Public Class FrmCirLostItem
                     cm.Parameters.Add(":cirid", Processlost.cirid)
 
                     cm.CommandText = strSQL
-                    cm.ExecuteNonQuery()
+                    If cm.ExecuteNonQuery() = 0 Then
+                        Throw New InvalidOperationException("lib_cirinformlost " & Processlost.cirid & " is already closed")
+                    End If
 
                     '----- บันทึกข้อมูลค่าธรรมเนียมการปรับ ลงใน การเงิน ( lib_cirtransac ) -----
                     strSQL = "update lib_cirtransac set "
@@ -329,7 +330,9 @@ Partial Public Class FrmCirLostItem
                     cm.Parameters.Add(":cirid", Processlost.cirid)
 
                     cm.CommandText = strSQL
-                    cm.ExecuteNonQuery()
+                    If cm.ExecuteNonQuery() = 0 Then
+                        Throw New InvalidOperationException("lib_cirinformlost " & Processlost.cirid & " is already closed")
+                    End If
 
 
                     '----- บันทึกข้อมูลค่าธรรมเนียมการปรับ ลงใน การเงิน ( lib_cirtransac ) -----
@@ -494,7 +497,9 @@ Partial Public Class FrmCirLostItem
                     cm.Parameters.Add(":cirid", Processlost.cirid)
 
                     cm.CommandText = strSQL
-                    cm.ExecuteNonQuery()
+                    If cm.ExecuteNonQuery() = 0 Then
+                        Throw New InvalidOperationException("lib_cirinformlost " & Processlost.cirid & " is already closed")
+                    End If
 
                     '----- บันทึกข้อมูลค่าปรับ (0)  ลงใน การเงิน ( lib_cirtransac ) -----
                     strSQL = "update lib_cirtransac set "

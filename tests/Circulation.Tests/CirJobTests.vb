@@ -562,7 +562,7 @@ Public Class CirJobTests
     End Sub
 
     <Fact>
-    Public Sub EnterInTheFeeBoxSettlesABoughtCopyWithoutItsPrice()
+    Public Sub EnterInTheFeeBoxSettlesABoughtCopyOnceWithoutItsPrice()
         Dim cirid = Lend("6002-1", "1002", 5, 2)
         Dim form = Session.OpenFromMenu(menu, "mnuLost")
         Ask("OK", Sub() Enter(form, "txtPatroncode", "P1002"))
@@ -576,6 +576,7 @@ Public Class CirJobTests
         Ask("No", Sub() Raise(form, "dgvlost_CellDoubleClick", lost, New DataGridViewCellEventArgs(0, 0)))
         Ctl(Of RadioButton)(form, "rbtBuy").Checked = True
         AskPrinting("Yes", Sub() Enter(form, "lbfee", Ctl(Of TextBox)(form, "lbfee").Text))
+        AskPrinting("Yes", Sub() Raise(form, "btnPayLost_Click", Nothing, EventArgs.Empty))
         Assert.Equal("50", Scalar("select sum(paymoney) from lib_cirtransac where cirid = :c and invoiceid is not null", New SQLParam(":c", cirid)))
         form.Close()
     End Sub
