@@ -409,6 +409,7 @@ Partial Public Class FrmCirPatronPay
                     End If
                 End If
             End While
+            _note = Mid(_note, 1, 200)
             Dim _msg As String = getMessage("คุณต้องการยกเว้นค่าปรับใช่หรือไม่?")
             If MessageBox.Show(_msg, "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                 Dim sInvoiceid As String = ""
@@ -416,16 +417,18 @@ Partial Public Class FrmCirPatronPay
                 ' ids.
                 If Fine.GenInvoice(AddressOf Fine.GenExceptID, sInvoiceid) = False Then
                     MessageBox.Show("ทำรายการไม่สำเร็จ โปรดทำรายการใหม่อีกครั้ง")
+                    btnExcept.Enabled = True
                     Exit Sub
                 End If
                 Dim AddFine As Boolean = True
                 If rbtItemPay.Checked Then
                     For Each kvp As KeyValuePair(Of String, String) In tbl
                         Dim objFine As New Global.Circulation.Fine(CInt(kvp.Key))
-                        AddFine = objFine.Pay(sInvoiceid, Global.Circulation.Fine.eTransactype.Except, CDbl(kvp.Value), cboPaymenttype.SelectedValue.ToString, txtrefdoc.Text.Trim, _note)
+                        AddFine = AddFine And objFine.Pay(sInvoiceid, Global.Circulation.Fine.eTransactype.Except, CDbl(kvp.Value), cboPaymenttype.SelectedValue.ToString, txtrefdoc.Text.Trim, _note)
                     Next
                 Else
                 End If
+                If Not AddFine Then MessageBox.Show("ทำรายการไม่สำเร็จ โปรดทำรายการใหม่อีกครั้ง")
 
             End If
             Call CirUtil.Lastaction(Patronid, CirUtil.Ciraction.PayRFine)
@@ -435,6 +438,7 @@ Partial Public Class FrmCirPatronPay
             Call readFine()
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", FormID, 6, "1") + vbNewLine + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            btnExcept.Enabled = True
         End Try
     End Sub
 
