@@ -97,6 +97,7 @@ Public NotInheritable Class FrmMergeBib
 
                 Exit Sub
             End If
+            tstMainBib.Tag = bibid
         Else
             dgvMerge.Rows.Clear()
 
@@ -116,6 +117,7 @@ Public NotInheritable Class FrmMergeBib
 
                 Exit Sub
             End If
+            tstMergeBib.Tag = bibid
         End If
 
         strSQL = "select barcode " & _
@@ -596,14 +598,14 @@ Public NotInheritable Class FrmMergeBib
     End Sub
 
     Private Sub btnMerge_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMerge.Click
-        ' Checking the row count stops a merge when the typed id never loaded.
-        If (tstMainBib.Text.Trim = "" OrElse dgvMain.Rows.Count = 0) Then
+        ' Checking the row count and the loaded id stops a merge when the typed id never loaded.
+        If (tstMainBib.Text.Trim = "" OrElse dgvMain.Rows.Count = 0 OrElse tstMainBib.Text.Trim <> CStr(tstMainBib.Tag)) Then
             MessageBox.Show(getMessage("โปรดเลือกระเบียนหลัก"), "", _
                     MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If
 
-        If (tstMergeBib.Text.Trim = "" OrElse dgvMerge.Rows.Count = 0) Then
+        If (tstMergeBib.Text.Trim = "" OrElse dgvMerge.Rows.Count = 0 OrElse tstMergeBib.Text.Trim <> CStr(tstMergeBib.Tag) OrElse tstMergeBib.Text.Trim = tstMainBib.Text.Trim) Then
             MessageBox.Show(getMessage("โปรดเลือกระเบียนรอง"), "", _
                     MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
