@@ -321,7 +321,7 @@ Partial Public NotInheritable Class FrmMarcEditor
                 ' data.
                 authid = Regex.Match(d, "(?<=\x1F[_])[^\p{C}]+").ToString
                 If authid <> "" Then
-                    d = Regex.Replace(d, "\x1F_" & authid, "")
+                    d = Regex.Replace(d, "\x1F_" & Regex.Escape(authid), "")
                 End If
 
                 If de.Key = Library.LibConfig.LocalTagID Then
