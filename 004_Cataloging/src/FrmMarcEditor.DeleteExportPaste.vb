@@ -277,7 +277,7 @@ Partial Public Class FrmMarcEditor
                         If tagid <= "009" Then
                             ind1 = ""
                             ind2 = ""
-                            data = Trim(Mid(l, 5))
+                            data = Mid(l, 5).Trim(" "c, ChrW(9))
                             data = data.Replace(vbLf, "").Replace(vbCr, "")
                         Else
                             Dim i As Integer = 7
