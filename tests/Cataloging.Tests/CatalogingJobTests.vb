@@ -291,6 +291,28 @@ Public Class CatalogingJobTests
     End Sub
 
     <Fact>
+    Public Sub C06_MergeIsRefusedForOneRecordTwiceOrAnIdNotLoaded()
+        Dim main As String = NewRecord("ผนวก " & Guid.NewGuid.ToString("N").Substring(0, 6))
+        Dim dup As String = NewRecord("ผนวก " & Guid.NewGuid.ToString("N").Substring(0, 6))
+        Dim f = Session.OpenFromMenu(menu, "nodeMergeBib")
+        Dim mainBox = Session.Find(Of ToolStrip)(f, "ToolStrip1").Items("tstMainBib")
+        Dim mergeBox = Session.Find(Of ToolStrip)(f, "ToolStrip2").Items("tstMergeBib")
+        mainBox.Text = main
+        Session.Raise(f, "tsbMainLoad_Click", Nothing, EventArgs.Empty)
+        mergeBox.Text = main
+        Session.Raise(f, "tsbMergeLoad_Click", Nothing, EventArgs.Empty)
+        Assert.Contains(Session.Answering("Yes", Sub() Session.Raise(f, "btnMerge_Click", Nothing, EventArgs.Empty)), Function(m) m.Contains("โปรดเลือกระเบียนรอง"))
+        Assert.Equal("1", Scalar("select bibstatusid from lib_bibinfo where bibid=:b", New SQLParam(":b", main)))
+        ' An id typed in the main box without loading it is not merged into
+        mergeBox.Text = dup
+        Session.Raise(f, "tsbMergeLoad_Click", Nothing, EventArgs.Empty)
+        mainBox.Text = NewRecord("ผนวก " & Guid.NewGuid.ToString("N").Substring(0, 6))
+        Assert.Contains(Session.Answering("Yes", Sub() Session.Raise(f, "btnMerge_Click", Nothing, EventArgs.Empty)), Function(m) m.Contains("โปรดเลือกระเบียนหลัก"))
+        Assert.Equal("1", Scalar("select bibstatusid from lib_bibinfo where bibid=:b", New SQLParam(":b", dup)))
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub C07_CallNumberLabelIsPrintedAndLogged()
         Dim bibid As String = NewRecord("ลาเบล " & Guid.NewGuid.ToString("N").Substring(0, 6))
         Dim barcode As String = "L" & bibid

@@ -47,6 +47,7 @@ Public Class ParallelSiteTests
             ' The record's item list shows the parallel site's copies (GetItemByBib)
             Dim list As New Cataloging.FrmItemList
             list.getForm(bibid)
+            Assert.Equal(bibid2_0, CStr(Session.Find(Of DataGridView)(list, "dgvHeader").Rows(0).Cells(1).Value))
             Assert.Contains(Session.Find(Of DataGridView)(list, "dgvItem").Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("ColBarcode").Value) = barcode)
             list.Close()
         Finally
