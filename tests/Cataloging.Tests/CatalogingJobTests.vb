@@ -472,6 +472,10 @@ Public Class CatalogingJobTests
             Assert.Equal("15", Scalar("select itemstatusid from lib_item where barcode=:c", New SQLParam(":c", b)))
             Assert.Equal("1", Scalar("select count(*) from lib_itemstatuschange where itemid=:i and oldstatus=1 and newstatus=15", New SQLParam(":i", "g" & b)))
         Next
+        ' A second run on the same list logs the change back from the status it set
+        Session.Find(Of ComboBox)(f, "cmbItemStatus").SelectedValue = 1D
+        Session.Answering("Yes", Sub() Session.Raise(f, "btnStart_Click", Nothing, EventArgs.Empty))
+        Assert.Equal("1", Scalar("select count(*) from lib_itemstatuschange where itemid=:i and oldstatus=15 and newstatus=1", New SQLParam(":i", "g" & barcodes(0))))
         ' The header's tick box ticks every row (Mono raises only the grid's header click), which then leave the list
         Dim grid = Session.Find(Of DataGridView)(f, "dgvItem")
         grid.GetType.GetMethod("OnColumnHeaderMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellMouseEventArgs(0, -1, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))})
