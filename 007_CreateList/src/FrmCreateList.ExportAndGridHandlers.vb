@@ -114,13 +114,7 @@ Partial Public NotInheritable Class FrmCreateList
                     ' 3997 bytes, ending on a whole character, and marked with "...". Thai characters take three bytes each in UTF-8,
                     ' so a row of 1,400 Thai characters (4,200 bytes) is cut.
                     If bytes.Length > 4000 Then
-                        Dim cut As Integer = 3997
-                        Do While cut > 0 AndAlso (bytes(cut) And &HC0) = &H80
-                            cut -= 1
-                        Loop
-                        Dim newBytes(cut - 1) As Byte
-                        Array.Copy(bytes, newBytes, cut)
-                        rowdata = System.Text.Encoding.UTF8.GetString(newBytes) & "..."
+                        rowdata = GlobalFunction.Utf8Head(bytes, 3997) & "..."
                     End If
 
                     strSQL = "insert into lib_crlreviewfilerec(rvfrecdata, rvfid) "

@@ -461,13 +461,7 @@ Partial Public NotInheritable Class FrmCreateList
                             ' character, plus the three-byte "...", giving at most 4000. For
                             ' example, a 5,000-byte row is stored as at most 3997 bytes and "...".
                             If ByteData.Length > 4000 Then
-                                Dim ByteLimit(4000) As Byte
-                                Array.Copy(ByteData, ByteLimit, 3997)
-                                Dim CutLen As Integer = 3997
-                                While CutLen > 0 AndAlso (ByteData(CutLen) And &HC0) = &H80
-                                    CutLen -= 1
-                                End While
-                                RecVal = Encoding.UTF8.GetString(ByteLimit, 0, CutLen) & "..."
+                                RecVal = GlobalFunction.Utf8Head(ByteData, 3997) & "..."
                             End If
 
                             strSQL = "insert into lib_crlreviewfilerec(rvfrecdata, rvfid) values(:RecData, :RvfID) "

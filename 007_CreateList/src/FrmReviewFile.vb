@@ -316,13 +316,7 @@ Public NotInheritable Class FrmReviewFile
                         ' character boundary, and get "..." appended. A 5000-byte row is stored as
                         ' at most 3997 bytes plus the three dots.
                         If data.Length > 4000 Then
-                            Dim tmp As Byte() = New Byte(3996) {}
-                            Array.Copy(data, tmp, 3997)
-                            Dim cut As Integer = 3997
-                            While (data(cut) And &HC0) = &H80
-                                cut -= 1
-                            End While
-                            rvfRowValue = System.Text.Encoding.UTF8.GetString(tmp, 0, cut) & "..."
+                            rvfRowValue = GlobalFunction.Utf8Head(data, 3997) & "..."
                         End If
 
                         strSQL = "insert into lib_crlreviewfilerec(rvfrecdata, rvfid) values(:RecData, :RvfID) "
@@ -452,13 +446,7 @@ Public NotInheritable Class FrmReviewFile
                         rvfRowValue = rvfRowValue.TrimEnd(ChrW(18))
                         Dim data As Byte() = System.Text.Encoding.UTF8.GetBytes(rvfRowValue)
                         If data.Length > 4000 Then
-                            Dim tmp As Byte() = New Byte(3996) {}
-                            Array.Copy(data, tmp, 3997)
-                            Dim cut As Integer = 3997
-                            While (data(cut) And &HC0) = &H80
-                                cut -= 1
-                            End While
-                            rvfRowValue = System.Text.Encoding.UTF8.GetString(tmp, 0, cut) & "..."
+                            rvfRowValue = GlobalFunction.Utf8Head(data, 3997) & "..."
                         End If
 
                         strSQL = "insert into lib_crlreviewfilerec(rvfrecdata, rvfid) values(:RecData, :RvfID) "

@@ -37,4 +37,16 @@ Public Class GlobalFunction
 		End If
 		Return dt
 	End Function
+
+	''' <summary>
+	''' The text of bytes (UTF-8) up to limit bytes, ending on a whole character: a character
+	''' whose bytes run past limit is left out.
+	''' </summary>
+	Public Shared Function Utf8Head(ByVal bytes As Byte(), ByVal limit As Integer) As String
+		Dim cut As Integer = limit
+		While cut > 0 AndAlso (bytes(cut) And &HC0) = &H80
+			cut -= 1
+		End While
+		Return System.Text.Encoding.UTF8.GetString(bytes, 0, cut)
+	End Function
 End Class
