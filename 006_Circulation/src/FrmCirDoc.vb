@@ -16,6 +16,9 @@ Partial Public Class FrmCirDoc
         InitializeComponent()
         Me.type = type
         Me.DocTable = docDT
+        ' Attached once: Refresh may rebuild the document, and only reports with a header
+        ' subreport raise SubreportProcessing.
+        AddHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
     End Sub
 
     ''' <summary>
@@ -84,7 +87,7 @@ Partial Public Class FrmCirDoc
     ''' <summary>
     ''' Builds a one-row header table each time a subreport asks for data. The table and source name
     ''' "datasetheader" must match the subreport's dataset. logopath is a file path, which the
-    ''' report can load only because the builders that attach this handler also set
+    ''' report can load only because the builders of reports with this subreport also set
     ''' EnableExternalImages.
     ''' </summary>
     Public Sub HeaderSubreportProcessingEventHandler(ByVal sender As Object, ByVal e As SubreportProcessingEventArgs)
@@ -147,8 +150,6 @@ Partial Public Class FrmCirDoc
         ' The path is relative to the application folder. The source name "dtcheckout" must match
         ' the dataset in the rdlc.
         Me.ReportViewer1.LocalReport.ReportPath = My.Application.Info.DirectoryPath & "\Circulation\Document\rptCheckoutList.rdlc"
-        RemoveHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
-        AddHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
         ' Clearing first ensures only this document's table is bound when the viewer is reused.
         Me.ReportViewer1.LocalReport.DataSources.Clear()
         Me.ReportViewer1.LocalReport.EnableExternalImages = True
@@ -413,8 +414,6 @@ Partial Public Class FrmCirDoc
         Else
             Me.ReportViewer1.LocalReport.ReportPath = My.Application.Info.DirectoryPath & "\Circulation\Document\rptdocumentdelivery.rdlc"
         End If
-        RemoveHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
-        AddHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
         Me.ReportViewer1.LocalReport.DataSources.Clear()
         Me.ReportViewer1.LocalReport.EnableExternalImages = True
         Me.ReportViewer1.LocalReport.DataSources.Add(New Microsoft.Reporting.WinForms.ReportDataSource("dtdd", ds.Tables("dtdd")))
@@ -456,8 +455,6 @@ Partial Public Class FrmCirDoc
             dt.Rows.Add(dr)
         Next
         Me.ReportViewer1.LocalReport.ReportPath = My.Application.Info.DirectoryPath & "\Circulation\Document\rptDDbyLocation.rdlc"
-        RemoveHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
-        AddHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
         Me.ReportViewer1.LocalReport.DataSources.Clear()
         Me.ReportViewer1.LocalReport.EnableExternalImages = True
         ' The data source is named "dtdddoc" although the table is "dtdd". The name must match the
@@ -496,8 +493,6 @@ Partial Public Class FrmCirDoc
             dt.Rows.Add(dr)
         Next
         Me.ReportViewer1.LocalReport.ReportPath = My.Application.Info.DirectoryPath & "\Circulation\Document\rptDDList.rdlc"
-        RemoveHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
-        AddHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
         Me.ReportViewer1.LocalReport.DataSources.Clear()
         Me.ReportViewer1.LocalReport.EnableExternalImages = True
         Me.ReportViewer1.LocalReport.DataSources.Add(New Microsoft.Reporting.WinForms.ReportDataSource("dtddlist", ds.Tables("dtddlist")))
@@ -545,8 +540,6 @@ Partial Public Class FrmCirDoc
             dtChk.Rows.Add(dr)
         Next
         Me.ReportViewer1.LocalReport.ReportPath = My.Application.Info.DirectoryPath & "\Circulation\Document\rptReturnList.rdlc"
-        RemoveHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
-        AddHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
         Me.ReportViewer1.LocalReport.DataSources.Clear()
         Me.ReportViewer1.LocalReport.EnableExternalImages = True
         Me.ReportViewer1.SetDisplayMode(DisplayMode.PrintLayout)
@@ -579,8 +572,6 @@ Partial Public Class FrmCirDoc
             dt.Rows.Add(dr)
         Next
         Me.ReportViewer1.LocalReport.ReportPath = My.Application.Info.DirectoryPath & "\Circulation\Document\rptintransit.rdlc"
-        RemoveHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
-        AddHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
         Me.ReportViewer1.LocalReport.DataSources.Clear()
         Me.ReportViewer1.LocalReport.EnableExternalImages = True
         Me.ReportViewer1.SetDisplayMode(DisplayMode.PrintLayout)
@@ -597,8 +588,6 @@ Partial Public Class FrmCirDoc
         Dim dt As DataTable = ds.Tables("dtrd")
         Me.ReportViewer1.LocalReport.ReportPath = My.Application.Info.DirectoryPath & "\Circulation\Document\rptDeliver.rdlc"
 
-        RemoveHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
-        AddHandler Me.ReportViewer1.LocalReport.SubreportProcessing, AddressOf Me.HeaderSubreportProcessingEventHandler
         Me.ReportViewer1.LocalReport.DataSources.Clear()
         Me.ReportViewer1.LocalReport.EnableExternalImages = True
         Me.ReportViewer1.ProcessingMode = Microsoft.Reporting.WinForms.ProcessingMode.Local
