@@ -56,9 +56,7 @@ Partial Public Class FrmCirLostItem
                     .Parameters.Add(":vtcid", PublicVar.VirtualID)
                     .Parameters.Add(":cirid", Processlost.cirid)
                     .CommandText = strSQL
-                    If .ExecuteNonQuery() = 0 Then
-                        Throw New InvalidOperationException("lib_cirinformlost " & Processlost.cirid & " is already closed")
-                    End If
+                    CloseOpenReport(objComm)
                 End With
 
                 ' cirflag 0 together with a return date and time marks the loan as returned, using

@@ -157,9 +157,7 @@ Partial Public Class FrmCirLostItem
                     cm.Parameters.Add(":cirid", Processlost.cirid)
 
                     cm.CommandText = strSQL
-                    If cm.ExecuteNonQuery() = 0 Then
-                        Throw New InvalidOperationException("lib_cirinformlost " & Processlost.cirid & " is already closed")
-                    End If
+                    CloseOpenReport(cm)
 
                     '----- บันทึกข้อมูลค่าธรรมเนียมการปรับ ลงใน การเงิน ( lib_cirtransac ) -----
                     strSQL = "update lib_cirtransac set "
@@ -330,9 +328,7 @@ Partial Public Class FrmCirLostItem
                     cm.Parameters.Add(":cirid", Processlost.cirid)
 
                     cm.CommandText = strSQL
-                    If cm.ExecuteNonQuery() = 0 Then
-                        Throw New InvalidOperationException("lib_cirinformlost " & Processlost.cirid & " is already closed")
-                    End If
+                    CloseOpenReport(cm)
 
 
                     '----- บันทึกข้อมูลค่าธรรมเนียมการปรับ ลงใน การเงิน ( lib_cirtransac ) -----
@@ -497,9 +493,7 @@ Partial Public Class FrmCirLostItem
                     cm.Parameters.Add(":cirid", Processlost.cirid)
 
                     cm.CommandText = strSQL
-                    If cm.ExecuteNonQuery() = 0 Then
-                        Throw New InvalidOperationException("lib_cirinformlost " & Processlost.cirid & " is already closed")
-                    End If
+                    CloseOpenReport(cm)
 
                     '----- บันทึกข้อมูลค่าปรับ (0)  ลงใน การเงิน ( lib_cirtransac ) -----
                     strSQL = "update lib_cirtransac set "

@@ -87,6 +87,16 @@ Partial Public Class FrmCirLostItem
     End Sub
 
     ''' <summary>
+    ''' Runs cmd, the update that closes the current loss report "where ... and closedate is null".
+    ''' A report already closed updates no row and throws, so the caller's transaction rolls back.
+    ''' </summary>
+    Private Sub CloseOpenReport(ByVal cmd As Oracle.ManagedDataAccess.Client.OracleCommand)
+        If cmd.ExecuteNonQuery() = 0 Then
+            Throw New InvalidOperationException("lib_cirinformlost " & Processlost.cirid & " is already closed")
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Returns True only when the connection opened and all four updates ran and committed. On any
     ''' failure it shows a coded message and returns False.
     ''' </summary>
@@ -135,9 +145,7 @@ Partial Public Class FrmCirLostItem
                         .Parameters.Add(":note", Processlost.Note)
                         .Parameters.Add(":cirid", Processlost.cirid)
                         .CommandText = strSQL
-                        If .ExecuteNonQuery() = 0 Then
-                            Throw New InvalidOperationException("lib_cirinformlost " & Processlost.cirid & " is already closed")
-                        End If
+                        CloseOpenReport(comm)
                     End With
 
                     strSQL = "update lib_circulation set "
