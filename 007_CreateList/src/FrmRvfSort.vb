@@ -81,10 +81,10 @@ Public NotInheritable Class FrmRvfSort
         e.Graphics.TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit
 
         If e.Item.Selected Then
-            e.Graphics.FillRectangle(New Drawing.SolidBrush(SystemColors.Highlight), e.Bounds)
+            e.Graphics.FillRectangle(SystemBrushes.Highlight, e.Bounds)
             e.Graphics.DrawString(e.Item.Text, lsv.Font, Brushes.White, e.Item.Position)
         Else
-            e.Graphics.FillRectangle(New Drawing.SolidBrush(SystemColors.Window), e.Bounds)
+            e.Graphics.FillRectangle(SystemBrushes.Window, e.Bounds)
             e.Graphics.DrawString(e.Item.Text, lsv.Font, Brushes.Black, e.Item.Position, Drawing.StringFormat.GenericTypographic)
         End If
     End Sub
