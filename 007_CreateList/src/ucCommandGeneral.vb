@@ -118,7 +118,7 @@ Public Class ucCommandGeneral
             RaiseEvent CommandClick(New CmdGenEventArgs With {.FieldID = cmbField.SelectedValue.ToString, _
                                                               .CommandID = cmbCommand.SelectedValue.ToString, _
                                                               .Value = txtValue1.Text, _
-                                                              .Value2 = If(txtValue2.Visible, txtValue2.Text, "")})
+                                                              .Value2 = If(txtValue2.Enabled, txtValue2.Text, "")})
         Else
             If txtValue1.Tag Is Nothing Then
                 MessageBox.Show("กรุณาระบุข้อมูลให้ครบ", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -128,7 +128,7 @@ Public Class ucCommandGeneral
             RaiseEvent CommandClick(New CmdGenEventArgs With {.FieldID = cmbField.SelectedValue.ToString, _
                                                               .CommandID = cmbCommand.SelectedValue.ToString, _
                                                               .Value = CType(txtValue1.Tag, String), _
-                                                              .Value2 = If(txtValue2.Visible, CType(txtValue2.Tag, String), "")})
+                                                              .Value2 = If(txtValue2.Enabled, CType(txtValue2.Tag, String), "")})
         End If
 
     End Sub
