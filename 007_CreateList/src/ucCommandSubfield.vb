@@ -73,6 +73,11 @@ Public Class ucCommandSubfield
         ' When the tag has no subfields, one row for subfield a is added so both lists still have
         ' an item to select.
         If dt Is Nothing OrElse dt.Rows.Count = 0 Then
+            If dt Is Nothing Then
+                dt = New DataTable
+                dt.Columns.Add("fieldid")
+                dt.Columns.Add("description")
+            End If
             Dim row As DataRow = dt.NewRow()
             row("description") = "a เขตข้อมูลย่อย a"
             row("fieldid") = "242"
@@ -123,6 +128,7 @@ Public Class ucCommandSubfield
         ' It is queried on every key release while this holds.
         If txtTag.Text.Trim.Length = 3 AndAlso IsNumeric(txtTag.Text) AndAlso txtTag.Text > "009" Then
             Dim dtList As DataTable = getSubfield(txtTag.Text)
+            If dtList Is Nothing Then Exit Sub
 
             cmbSubfield1.DisplayMember = "description"
             cmbSubfield1.ValueMember = "fieldid"
@@ -143,6 +149,11 @@ Public Class ucCommandSubfield
                 MessageBox.Show("กรุณากรอกข้อมูลให้ครบ", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return
             End If
+        End If
+
+        If cmbSubfield1.SelectedValue Is Nothing Then
+            MessageBox.Show("กรุณากรอกข้อมูลให้ครบ", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Return
         End If
 
         ' Subfield is sent only while cmbSubfield2 is enabled, which is only for command "16". Its
