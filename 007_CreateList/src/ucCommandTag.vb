@@ -216,8 +216,8 @@ Public Class ucCommandTag
                                                           .FieldID = sFieldID, _
                                                           .TagID1 = txtTag1.Text, _
                                                           .TagID2 = txtTag2.Text, _
-                                                          .Indicator1 = cmbIndicator1.SelectedValue.ToString, _
-                                                          .Indicator2 = cmbIndicator2.SelectedValue.ToString, _
+                                                          .Indicator1 = Convert.ToString(cmbIndicator1.SelectedValue), _
+                                                          .Indicator2 = Convert.ToString(cmbIndicator2.SelectedValue), _
                                                           .Data = If(txtData.Text.Trim.StartsWith(BelsaVik.Library.LibConfig.SubfieldCode), "", BelsaVik.Library.LibConfig.SubfieldCode & "a") & txtData.Text})
     End Sub
 
