@@ -30,8 +30,9 @@ Public Class Isbn
         Dim LoopCount As Integer
 
         convert13to10 = s
-        If s.Length <> 13 Then Exit Function
+        If s.Length <> 13 OrElse Not s.StartsWith("978") Then Exit Function
         ISBN10 = Mid(s, 4, 9)
+        If Not Regex.IsMatch(ISBN10, "^[0-9]{9}$") Then Exit Function
         i = 0
 
         For LoopCount = 10 To 2 Step -1
@@ -83,6 +84,7 @@ Public Class Isbn
     ''' 檢查 ISBN
     ''' </summary>
     Public Shared Function CheckDigit(ByVal code As String) As Boolean
+        code = code.Trim
         If code.Trim.Length = 10 Then
             Return CheckDigit10(code)
         ElseIf code.Trim.Length = 13 Then
