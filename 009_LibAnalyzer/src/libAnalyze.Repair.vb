@@ -70,13 +70,13 @@ Partial Public Class libAnalyze
                         If OCLCReplace IsNot Nothing Then
                             ' Leader replacements from OCLCReplace run before the position
                             ' defaults below. Position is "nn" or "nn-nn", and only the single
-                            ' character at index first + 1 is tested, so "05-06" tests index 6.
+                            ' character at index first is tested, so "05-06" tests index 5.
                             ' That character is replaced by op.Replace only when it fails the
                             ' position pattern and appears in op.Value, a list such as "a, b" read
                             ' as the class "[ab]".
                             For Each op As OCLC In OCLCReplace.Where(Function(o) o.TagID = "leader")
                                 Dim longPosArray() As String = op.Position.Split("-")
-                                Dim longPosFirst As Integer = CInt(longPosArray.First) + 1
+                                Dim longPosFirst As Integer = CInt(longPosArray.First)
                                 Dim longPosTotal As Integer = CInt(longPosArray.Last) - CInt(longPosArray.First) + 1
                                 If Not Regex.IsMatch(strS(longPosFirst), longPos(longPosFirst)) Then
                                     If Regex.IsMatch(strS(longPosFirst), "[" & op.Value.Replace(",", "").Replace(" ", "") & "]") Then
@@ -268,7 +268,7 @@ Partial Public Class libAnalyze
                                 End If
                             Case MaterialType.Music
                                 If UCLevel = VerifyLevel.National OrElse UCLevel = VerifyLevel.Minimal Then
-                                    If Not Regex.IsMatch(Mid(fieldMatcher.Marc.Subfield, 19, 2), "((a[n])|(b[dglt])|(c[abcghlnoprstyz])|(d[fv])|(f[glmt])|(g[m])|(h[y])|(j[z])|(m[cdioprsuz])|(n[cn])|(o[prv])|(p[gmoprstv])|(r[cdgipq])|(s[dgnptuy])|(t[cls])|(u[u])|(v[ir])|(w[z])|(z[az])|(||))") Then fieldMatcher.Marc.Subfield = fieldMatcher.Marc.Subfield.Remove(18, 2).Insert(18, "uu")
+                                    If Not Regex.IsMatch(Mid(fieldMatcher.Marc.Subfield, 19, 2), "((a[n])|(b[dglt])|(c[abcghlnoprstyz])|(d[fv])|(f[glmt])|(g[m])|(h[y])|(j[z])|(m[cdioprsuz])|(n[cn])|(o[prv])|(p[gmoprstv])|(r[cdgipq])|(s[dgnptuy])|(t[cls])|(u[u])|(v[ir])|(w[z])|(z[az])|(\|\|))") Then fieldMatcher.Marc.Subfield = fieldMatcher.Marc.Subfield.Remove(18, 2).Insert(18, "uu")
                                 End If
                                 If UCLevel = VerifyLevel.National OrElse UCLevel = VerifyLevel.Minimal Then
                                     If Not Regex.IsMatch(Mid(fieldMatcher.Marc.Subfield, 22, 1), "[\#defnu\|\s]") Then fieldMatcher.Marc.Subfield = fieldMatcher.Marc.Subfield.Remove(21, 1).Insert(21, "#")
