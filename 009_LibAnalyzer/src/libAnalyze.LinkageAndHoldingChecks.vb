@@ -25,6 +25,7 @@ Partial Public Class libAnalyze
                 linkage = linkage.Replace("/(N", "")
                 linkage = linkage.Replace("/(S", "")
                 linkage = linkage.Replace("/(2/r", "")
+                linkage = linkage.Replace("/r", "")
                 If Not Regex.IsMatch(linkage, "^[0-9]{3}\-[0-9]{2}$") Then
                     errors.Add("เขตข้อมูล " & row.TagID & " เขตข้อมูลย่อย 6 รูปแบบไม่ถูกต้อง")
                 End If
