@@ -24,11 +24,11 @@ Public Class FrmAddPTTYPE
         Dim dt As DataTable = cmd.GetRows(cmdStr, sqlPrams)
         ' Placeholder row with value "0"; btnOk_Click treats "0" as no choice, so no real member
         ' type may use ID "0".
-        dt.Rows.Add("0", getMessage("ระบุประเภทสมาชิก"))
         If cmd.GetError <> "" Then
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "08", FormID, 1, "0") + vbNewLine + cmd.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else
             If Not IsNothing(dt) Then
+                dt.Rows.Add("0", getMessage("ระบุประเภทสมาชิก"))
                 cboPTType.DataSource = dt
                 cboPTType.ValueMember = "PTTYPEID"
                 cboPTType.DisplayMember = "PTTYPENAME"
