@@ -185,10 +185,19 @@ Public Class FrmCardLot
         Dim errImg As Image = Nothing
         Dim OkImg As Image = Nothing
 
-        For Each dr As DataGridViewRow In dgvPatron.Rows
+        Dim rows As New List(Of DataGridViewRow)
+        Dim paths As New List(Of String)
+        Me.Invoke(New MethodInvoker(Sub()
+                                        For Each r As DataGridViewRow In dgvPatron.Rows
+                                            rows.Add(r)
+                                            paths.Add(r.Cells("colpicpath").Value.ToString)
+                                        Next
+                                    End Sub))
+        For i As Integer = 0 To rows.Count - 1
+            Dim dr As DataGridViewRow = rows(i)
             errImg = Nothing
             OkImg = Nothing
-            Dim picPath As String = dr.Cells("colpicpath").Value.ToString
+            Dim picPath As String = paths(i)
             ' "default.jpg" is marked as no photo without asking the server. LCase makes the match
             ' case-insensitive.
             If LCase(picPath) = "default.jpg" Then
@@ -200,7 +209,10 @@ Public Class FrmCardLot
                     errImg = My.Resources.Block16
                 End If
             End If
-            dr.Cells("colimage").Value = errImg
+            Dim rowImg As Image = errImg
+            Me.Invoke(New MethodInvoker(Sub()
+                                            If dr.DataGridView Is dgvPatron Then dr.Cells("colimage").Value = rowImg
+                                        End Sub))
         Next
     End Sub
 
@@ -259,7 +271,7 @@ Public Class FrmCardLot
             FlowLayoutPanel1.Controls.Clear()
             Exit Sub
         End If
-        FlowLayoutPanel1.Controls.Clear()
+        ClearCardPanel()
         ' This is the last list index shown on this page. With 10 per page and 23 rows, page index
         ' 2 gives 10*3-1 = 29, which is not below 23, so it is cut to 22 and the loop covers
         ' indexes 20 to 22.
@@ -350,10 +362,12 @@ Public Class FrmCardLot
             If carderror <> "" Then
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "08", Formid, 0, "1") & vbNewLine & carderror, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 carddt = Nothing
+                Continue For
             End If
             If carddt.Rows.Count = 0 Then
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "08", Formid, 0, "2") & vbNewLine & getMessage("ไม่พบข้อมูลสมาชิก"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 carddt = Nothing
+                Continue For
             End If
 
             Dim pDetail As New cardPanel
@@ -362,6 +376,7 @@ Public Class FrmCardLot
             Catch ex As Exception
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "08", Formid, 0, "3") & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 carddt = Nothing
+                Continue For
             End Try
 
             ' The table is rebuilt for every card, so each rendered thumbnail is bound to exactly
@@ -392,8 +407,12 @@ Public Class FrmCardLot
                 request.Credentials = New System.Net.NetworkCredential(PtMod.picUser, PtMod.picPass)
                 ' pImage is later read by getByteFromImage, so this stream has to stay open until
                 ' then.
-                Dim response As Stream = New MemoryStream(request.DownloadData(PtMod.picPath & "/" & carddt.Rows(0)("picpath").ToString))
-                pImage = Image.FromStream(response)
+                Try
+                    Dim response As Stream = New MemoryStream(request.DownloadData(PtMod.picPath & "/" & carddt.Rows(0)("picpath").ToString))
+                    pImage = Image.FromStream(response)
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                End Try
                 request.Dispose()
             End If
             drCard("Photo") = StringConverter.getByteFromImage(pImage)
@@ -486,6 +505,7 @@ Public Class FrmCardLot
             ' MemoryStream must not be disposed while the thumbnail shows it.
             Dim msViewer As New MemoryStream(byteViewer)
             pictureBox.Image = Image.FromStream(msViewer)
+            pictureBox.Tag = msViewer
             FlowLayoutPanel1.Controls.Add(pictureBox)
             graph.Dispose()
         Next
@@ -516,6 +536,17 @@ Public Class FrmCardLot
             btnNext.Enabled = False
         End If
         Me.Cursor = Cursors.Default
+    End Sub
+
+    Private Sub ClearCardPanel()
+        For Each c As Control In FlowLayoutPanel1.Controls.Cast(Of Control)().ToList()
+            Dim pb As PictureBox = TryCast(c, PictureBox)
+            Dim img As Image = If(pb IsNot Nothing, pb.Image, Nothing)
+            c.Dispose()
+            If img IsNot Nothing Then img.Dispose()
+            If TypeOf c.Tag Is IDisposable Then DirectCast(c.Tag, IDisposable).Dispose()
+        Next
+        FlowLayoutPanel1.Controls.Clear()
     End Sub
 
     Private Sub cboRowPerPage_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboRowPerPage.SelectedIndexChanged
@@ -667,6 +698,7 @@ Public Class FrmCardLot
             cLayout.PhotoPadding = pPadding
             cLayout.setReportLayout(pDetail, PrintDoc)
         Catch ex As Exception
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "08", Formid, stepNo, "4") & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return Nothing
         End Try
         Return myDT
@@ -691,6 +723,7 @@ Public Class FrmCardLot
             Dim fReader As StreamReader
             fReader = New StreamReader(filename)
             Dim strVal As String = fReader.ReadToEnd()
+            fReader.Close()
             Dim lines As New List(Of String)
             ' Lines are split on CR LF only. A file with LF-only line ends arrives as one long
             ' line. Blank lines, such as the one after a final newline, find no member and are
@@ -725,6 +758,7 @@ Public Class FrmCardLot
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "08", Formid, stepNo, "1") & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.Cursor = Cursors.Default
         End Try
+        Me.Cursor = Cursors.Default
         lbltotal.Text = "Total " & dgvPatron.Rows.Count.ToString("#,##0") & " record(s)"
         ' Lets the grid and total paint before the photo check and the first card preview start.
         Application.DoEvents()
@@ -828,15 +862,20 @@ Public Class FrmCardLot
         Dim webStream As Stream = Nothing
         Dim webRequest As System.Net.WebRequest = System.Net.WebRequest.Create(url)
         webRequest.Credentials = New System.Net.NetworkCredential(PtMod.picUser, PtMod.picPass)
+        Dim webResponse As System.Net.WebResponse = Nothing
         Try
-            Dim webResponse As System.Net.WebResponse
             webResponse = webRequest.GetResponse()
-            webStream = webRequest.GetResponse().GetResponseStream
-            Dim pImage As Image = Image.FromStream(webRequest.GetResponse().GetResponseStream)
+            webStream = webResponse.GetResponseStream
+            Dim pImage As Image = Image.FromStream(webStream)
+            pImage.Dispose()
             webResponse.Close()
         Catch ex As Exception
-            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "08", Formid, stepNo, "1") & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Dim msg As String = String.Format("{0}.{1}.{2}.{3}", "08", Formid, stepNo, "1") & vbNewLine & ex.Message
+            Me.Invoke(New MethodInvoker(Sub() MessageBox.Show(msg, "", MessageBoxButtons.OK, MessageBoxIcon.Error)))
             Return False
+        Finally
+            If webStream IsNot Nothing Then webStream.Close()
+            If webResponse IsNot Nothing Then webResponse.Close()
         End Try
         Return True
     End Function
@@ -860,7 +899,7 @@ Public Class FrmCardLot
             ' the members after it.
             For i = 0 To patronList.Count - 1
                 Dim cardData As DataTable = loadMember(patronList(i))
-                printcard(cardData)
+                If cardData IsNot Nothing Then printcard(cardData)
             Next
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "08", Formid, 6, "1") & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -890,7 +929,7 @@ Public Class FrmCardLot
             If patronID <> "" Then
                 Me.Cursor = Cursors.WaitCursor
                 Dim cardData As DataTable = loadMember(patronID)
-                viewcard(cardData)
+                If cardData IsNot Nothing Then viewcard(cardData)
                 Me.Cursor = Cursors.Default
             End If
         Catch ex As Exception
