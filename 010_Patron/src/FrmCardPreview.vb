@@ -200,12 +200,18 @@ Public Class FrmCardPreview
                 ' A download is attempted only when picpath contains a dot. Otherwise the built-in
                 ' default photo is kept.
                 If .Item("picpath").ToString <> "" AndAlso .Item("picpath").ToString.IndexOf(".") > -1 Then
-                    Dim client As New WebClient
-                    client.Credentials = New NetworkCredential(picUser, picPass)
-                    Dim s As Stream
-                    s = New MemoryStream(client.DownloadData(picPath & "/" & dt1.Rows(0).Item("picpath").ToString))
-                    picphoto = Image.FromStream(s)
-                    client.Dispose()
+                    Try
+                        Using client As New WebClient
+                            client.Credentials = New NetworkCredential(picUser, picPass)
+                            Using s As Stream = New MemoryStream(client.DownloadData(picPath & "/" & dt1.Rows(0).Item("picpath").ToString))
+                                Using img As Image = Image.FromStream(s)
+                                    picphoto = New Bitmap(img)
+                                End Using
+                            End Using
+                        End Using
+                    Catch ex As Exception
+                        picphoto = My.Resources.User
+                    End Try
                 End If
                 Dim photo As Byte() = BelsaVik.StringConverter.getByteFromImage(picphoto)
                 rowCard("Photo") = photo
@@ -236,13 +242,14 @@ Public Class FrmCardPreview
                 ' converted to bytes. A panel without a background stores whatever
                 ' getByteFromImage returns for Nothing.
                 If crdPanel.BackgroundImage IsNot Nothing Then
-                    Dim tmpImage As Bitmap = New Bitmap(crdPanel.BackgroundImage)
-                    Dim bm As Bitmap = New Bitmap(crdPanel.Width, crdPanel.Height)
+                    Using tmpImage As Bitmap = New Bitmap(crdPanel.BackgroundImage)
+                        Dim bm As Bitmap = New Bitmap(crdPanel.Width, crdPanel.Height)
 
-                    Using g As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(bm)
-                        g.DrawImage(tmpImage, 0, 0, bm.Width + 10, bm.Height + 10)
+                        Using g As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(bm)
+                            g.DrawImage(tmpImage, 0, 0, bm.Width + 10, bm.Height + 10)
+                        End Using
+                        background = bm
                     End Using
-                    background = bm
                 End If
                 rowCard("Background") = BelsaVik.StringConverter.getByteFromImage(background)
                 ' The barcode is generated at the size of the layout's barcode control, and it
