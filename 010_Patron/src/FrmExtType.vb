@@ -67,6 +67,7 @@ Public Class FrmExtType
             Exit Sub
         Else
             If dt.Rows.Count = 0 Then
+                dgvExtType.Rows.Clear()
                 Exit Sub
 
             ElseIf dt.Rows.Count > 0 Then
@@ -97,6 +98,7 @@ Public Class FrmExtType
                 Me.DialogResult = Windows.Forms.DialogResult.Retry
                 Exit Sub
             Else
+                Call Clear()
                 Call Load_extType()
             End If
 
