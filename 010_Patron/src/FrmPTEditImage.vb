@@ -49,7 +49,10 @@ Public Class FrmPTEditImage
             Dim p As New PictureBox
             iNum = Integer.Parse(CStr(TBresize.Value))
             p.Image = Me.cropBitmap
+            If bm_source IsNot Nothing Then bm_source.Dispose()
             bm_source = New Bitmap(p.Image)
+            p.Dispose()
+            Dim oldDest As Bitmap = bm_dest
             ' The slider value is an integer scale factor: a 40x30 crop at value 3 gives 120x90.
             ' At 0, or before any crop, the Bitmap constructor throws and the preview is left
             ' unchanged.
@@ -57,7 +60,9 @@ Public Class FrmPTEditImage
             Dim g As Graphics = Graphics.FromImage(bm_dest)
             ' Draw bm_source into bm_dest
             g.DrawImage(bm_source, 0, 0, bm_dest.Width + i, bm_dest.Height + i)
+            g.Dispose()
             PBPreview.Image = bm_dest
+            If oldDest IsNot Nothing Then oldDest.Dispose()
             tempCnt = True
         Catch ex As Exception
 
@@ -81,6 +86,8 @@ Public Class FrmPTEditImage
             If (e.Button = Windows.Forms.MouseButtons.Left) Then
                 Me.cropX = e.X
                 Me.cropY = e.Y
+                Me.cropWidth = 0
+                Me.cropHeight = 0
 
                 Me.cropPen = New Pen(Me.cropPenColor, Me.cropPenSize)
                 Me.cropPen.DashStyle = Drawing2D.DashStyle.DashDotDot
@@ -103,7 +110,9 @@ Public Class FrmPTEditImage
                 PBCrop.Refresh()
                 Me.cropWidth = e.X - Me.cropX
                 Me.cropHeight = e.Y - Me.cropY
-                PBCrop.CreateGraphics.DrawRectangle(Me.cropPen, Me.cropX, Me.cropY, Me.cropWidth, Me.cropHeight)
+                Dim g As Graphics = PBCrop.CreateGraphics
+                g.DrawRectangle(Me.cropPen, Me.cropX, Me.cropY, Me.cropWidth, Me.cropHeight)
+                g.Dispose()
             End If
         Catch ex As Exception
             If Err.Number = 5 Then Exit Sub
@@ -121,7 +130,7 @@ Public Class FrmPTEditImage
             Try
                 ' A click without a drag, or a drag to the left, gives no positive width and keeps
                 ' the current preview.
-                If Me.cropWidth < 1 Then Exit Sub
+                If e.Button <> Windows.Forms.MouseButtons.Left OrElse Me.cropWidth < 1 Then Exit Sub
                 rect = New Rectangle(Me.cropX, Me.cropY, Me.cropWidth, Me.cropHeight)
                 ' Scaling the source to the control's size lets the mouse coordinates, which are
                 ' control pixels, be used directly as bitmap pixels.
@@ -135,6 +144,8 @@ Public Class FrmPTEditImage
                 cropGraphics.CompositingQuality = CompositingQuality.HighQuality
 
                 cropGraphics.DrawImage(sourceBitmap, 0, 0, rect, GraphicsUnit.Pixel)
+                cropGraphics.Dispose()
+                sourceBitmap.Dispose()
 
                 PBPreview.SizeMode = PictureBoxSizeMode.CenterImage
                 ' cropBitmap stays at the full crop size; the slider scales that, not this preview
