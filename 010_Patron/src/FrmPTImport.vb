@@ -566,7 +566,7 @@ Public Class FrmPTImport
                     e.Window.Message = "Import patron data " & i.ToString("#,###") & " of " & ImportData.Rows.Count.ToString("#,###") & " record(s)."
 
                 Catch ex As Exception
-
+                    dtFailed.ImportRow(_row)
                 End Try
 
             Next
@@ -581,6 +581,7 @@ Public Class FrmPTImport
             SetControlText(txtDupImport, iTotalDup.ToString("N0"))
 
             SetControlText(lblResult, strResult)
+            e.Result = True
 
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "08", FormID, 5, 0) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -588,9 +589,9 @@ Public Class FrmPTImport
         Finally
             processrunning = False
             processCancel = False
+            Flag_Cancel = False
+            confirmCancel = DialogResult.None
         End Try
-
-        e.Result = True
     End Function
 
     Private Sub SetControlText(ByVal aControl As Control, ByVal someText As String)
@@ -647,7 +648,7 @@ Public Class FrmPTImport
             Dim dt As DataTable = db.GetRows(strsql, New SQLParam(":usercode", barcode, OracleDbType.Varchar2, 100))
             If db.GetError <> "" Then
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "08", FormID, 7, 0) & vbCrLf & db.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                Return False
+                Throw New DataException(db.GetError)
             Else
                 If dt.Rows.Count > 0 Then
                     Return True
@@ -656,6 +657,8 @@ Public Class FrmPTImport
                 End If
             End If
 
+        Catch ex As DataException
+            Throw
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "08", FormID, 7, "1") & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -729,6 +732,8 @@ Public Class FrmPTImport
             Finally
                 db.CloseConn()
             End Try
+        Else
+            dtFinish = False
         End If
 
         Return dtFinish
@@ -809,6 +814,7 @@ Public Class FrmPTImport
                         Next
 
                     Catch ex As Exception
+                        Throw
                     Finally
                         If sw IsNot Nothing Then sw.Close()
                     End Try
