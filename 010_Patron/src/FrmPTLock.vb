@@ -150,10 +150,16 @@ Public Class FrmPTLock
         Dim strid As String = ""
         If Not txtUserCode.Text = "" Then
             If e.KeyCode = Keys.Enter Then
-                ' If no member matches, the member loaded earlier stays loaded and shown.
+                ' If no member matches, the member loaded earlier is cleared from the form.
                 strid = PTUser.getUserid(cleanStr(txtUserCode.Text))
                 If Not strid = "" Then
                     LoadUser(strid)
+                Else
+                    objUser = New PTUser()
+                    userid = ""
+                    txtUser.Text = ""
+                    txtuserType.Text = ""
+                    WMTReason.Text = ""
                 End If
             End If
         End If
@@ -170,6 +176,7 @@ Public Class FrmPTLock
             Case Windows.Forms.DialogResult.Retry
                 MessageBox.Show(getMessage("ลองใหม่อีกครั้ง") & lblUsercode.Text, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Select
+        frmPTSearch.Dispose()
     End Sub
 
     Private Sub FrmPTLock_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
