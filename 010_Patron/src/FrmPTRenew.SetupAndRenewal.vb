@@ -60,7 +60,7 @@ Partial Public Class FrmPTRenew
         Load_combofilter()
         Load_ComboPTType()
 
-        dtpPTTypeSetExpire.Value.AddDays(1)
+        dtpPTTypeSetExpire.Value = Date.Today.AddDays(1)
         cboRowPerPage.SelectedIndex = 0
         cboRowPerPagee.SelectedIndex = 0
         cboRowPerPaget.SelectedIndex = 0
@@ -497,11 +497,15 @@ Partial Public Class FrmPTRenew
                         ' The connection is closed on both commit and rollback.
                         .CloseConn(Nothing)
                     End Try
+                Else
+                    MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "08", FormID, 10, "2") + vbCrLf + .GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Return False
                 End If
             End With
         Catch ex As Exception
-            ' Any error before the transaction opens makes the method return False without a
-            ' message.
+            ' Any error before the transaction opens shows a warning and makes the method return
+            ' False.
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "08", FormID, 10, "3") + vbCrLf + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return False
         End Try
 
