@@ -72,6 +72,8 @@ Public Class FrmPTSearch
     End Sub
 
     Public Sub New(ByVal p1 As String, ByVal openMode As Integer)
+        ' This call is required by the Windows Form Designer.
+        InitializeComponent()
         _openMode = openMode
     End Sub
 
@@ -173,7 +175,7 @@ Public Class FrmPTSearch
             Dim db As New DbExecute
             picpath = db.GetResult(strSQL, New SQLParam(":memberid", memberid, OracleDbType.Varchar2, 100))
 
-            picpath = "http://" & GetPicParameter() & "/logo.jpg"
+            picpath = "http://" & GetPicParameter() & "/" & picpath
             Dim client As New Net.WebClient
 
             ' GDI+ needs the source stream to stay open for the image's lifetime, so the memory
@@ -282,6 +284,7 @@ Public Class FrmPTSearch
 
 
     Private Sub dgvSearchResult_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSearchResult.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         If searchtype = PTSearch.OFFICER Then
             OfficerID = dgvSearchResult.Item("uOfficerid", e.RowIndex).Value
             ' Officer and user rows hold their own id, so the member id is looked up; sMemberID is
@@ -296,8 +299,9 @@ Public Class FrmPTSearch
             If isMainForm = True Then
                 ' When this is the main screen, the chosen user's member record opens before this
                 ' form closes.
-                Dim f As New FrmPTMember(2, MemberID)
-                f.ShowDialog()
+                Using f As New FrmPTMember(2, MemberID)
+                    f.ShowDialog()
+                End Using
             End If
         End If
 
@@ -310,6 +314,8 @@ Public Class FrmPTSearch
         Dim keyword As New AutoCompleteStringCollection
         Dim keywordFname As New AutoCompleteStringCollection
         Dim keywordLname As New AutoCompleteStringCollection
+        Dim dt As DataTable
+        Dim strSQL As String = ""
         Dim db As New DbExecute
         Try
             Select Case searchtype
@@ -494,7 +500,7 @@ Public Class FrmPTSearch
                 If rowselectedindex <> "" Then
                     ' If the typed number is larger than the row count, Enter is ignored and the
                     ' digits stay buffered, so later digits extend the same number.
-                    If CDbl(rowselectedindex) > dgvSearchResult.RowCount Then
+                    If CDbl(rowselectedindex) > dgvSearchResult.RowCount OrElse CDbl(rowselectedindex) < 1 Then
 
                         Exit Sub
                     Else
@@ -638,8 +644,10 @@ Public Class FrmPTSearch
         Else
 
 
-            pbloadautocomplete.Image = My.Resources.loading1
-            Application.DoEvents()
+            pbloadautocomplete.BeginInvoke(New MethodInvoker(Sub()
+                                                                 pbloadautocomplete.Image = My.Resources.loading1
+                                                                 Application.DoEvents()
+                                                             End Sub))
             Dim SearchBy = e.Argument.ToString
             Dim obj1, obj2 As New AutoCompleteStringCollection
             Try
