@@ -199,6 +199,7 @@ Public Class PTDeposit
                     If reader.Read Then
                         balance = reader.GetValue(0)
                     End If
+                    reader.Close()
 
                     ' fund is signed: refills are positive and every refund or payment is
                     ' negative. A balance of 500 and a fine of 120 gives 500 + (-120) = 380, which
@@ -252,6 +253,8 @@ Public Class PTDeposit
                 Finally
                     .CloseConn(Nothing)
                 End Try
+            Else
+                AddSuccess = False
             End If
         End With
         ' These rows are written after the commit through a separate DbExecute, so they are not
@@ -282,6 +285,9 @@ Public Class PTDeposit
                                                  New SQLParam(":invoicecode", ftid, OracleDbType.Varchar2, 100)}
                         .Execute(strSQL, sql)
                 End Select
+                If .GetError <> "" Then
+                    MessageBox.Show(.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                End If
             End With
         End If
         Return AddSuccess
@@ -387,6 +393,8 @@ Public Class PTDeposit
                 Finally
                     .CloseConn(Nothing)
                 End Try
+            Else
+                AddSuccess = False
             End If
         End With
         Return AddSuccess
