@@ -57,6 +57,7 @@ Public Class PTMember
             idstr = db.GetResult(strSQL)
             If db.GetError <> "" Then
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "08", 0, 1, 0) & vbNewLine & db.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Return String.Empty
             Else
                 ' For example, a highest number of "1041" gives "1042".
                 If idstr <> "" Then
@@ -126,6 +127,7 @@ Public Class PTMember
 
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "08", FormID, 2, "2") & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return False
         End Try
         Return True
     End Function
@@ -196,6 +198,7 @@ Public Class PTMember
 
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "08", FormID, 3, "2") & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return False
         End Try
         Return True
     End Function
