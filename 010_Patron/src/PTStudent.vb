@@ -131,10 +131,11 @@ Public Class PTStudent
                 cmd.CommandText = "select userid from lib_ptstudent where userid = :userid"
                 cmd.Parameters.Clear()
                 cmd.Parameters.Add(":userid", Userid)
-                Dim reader = cmd.ExecuteReader
-                If reader.Read = True Then
-                    foundUserid = reader.GetValue(0).ToString
-                End If
+                Using reader = cmd.ExecuteReader
+                    If reader.Read = True Then
+                        foundUserid = reader.GetValue(0).ToString
+                    End If
+                End Using
                 ' No student row exists yet, so the insert statement shared with Insert is used.
                 If foundUserid = "" Then
                     cmd.Parameters.Clear()
