@@ -587,7 +587,7 @@ Public Class PTUser
             ' cause.
             StrSQL &= " and (unlockdate is null)"
             StrSQL &= " and (unlocktime is null)"
-            StrSQL &= " order by lockdate,locktime desc"
+            StrSQL &= " order by lockdate desc,locktime desc"
             Dim Db As New DbExecute
             cause = Db.GetResult(StrSQL, {New SQLParam(":userid", Userid)})
             If Db.GetError <> "" Then
@@ -621,6 +621,7 @@ Public Class PTUser
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "08", FormID, 8, "1") & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
+        If ptgid = "" Then Return 0
         Return CInt(ptgid)
     End Function
 
@@ -955,6 +956,8 @@ Public Class PTUser
                     Db.CloseConn(Conn)
                 End Try
 
+            Else
+                rtn = False
             End If
         End Using
         Return rtn
@@ -1023,6 +1026,8 @@ Public Class PTUser
                     Db.CloseConn(Conn)
                 End Try
 
+            Else
+                rtn = False
             End If
         End Using
         Return rtn
@@ -1078,6 +1083,8 @@ Public Class PTUser
                     Db.CloseConn(Conn)
                 End Try
 
+            Else
+                rtn = False
             End If
         End Using
         Return rtn
