@@ -132,6 +132,7 @@ Public Class PTEmployee : Inherits PTUser
                 If dr.Read Then
                     existuser = dr.GetValue(0).ToString
                 End If
+                dr.Close()
                 If existuser = "" Then 'ถ้าไม่มี user ใน lib_ptemployee ให้ insert
                     cmd.Parameters.Clear()
                     Dim empParams As OracleParameter() = Nothing
@@ -366,6 +367,7 @@ Public Class PTExtPerson : Inherits PTUser
                 If dr.Read Then
                     existuser = dr.GetValue(0).ToString
                 End If
+                dr.Close()
                 If existuser = "" Then 'ถ้าไม่มี user ใน lib_ptextperson ให้ insert
                     cmd.Parameters.Clear()
                     Dim extParams As OracleParameter() = Nothing
