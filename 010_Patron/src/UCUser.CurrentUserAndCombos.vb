@@ -327,15 +327,15 @@ Partial Public Class UCUser
     Private Sub Load_comboPTGroup()
         Dim db As New DbExecute
         Dim dt = db.GetRows(PtMod.GetPTGroupSQL)
-        ' Only groups 1, 2 and 3 are offered, matching the cases in CurrentUser. CopyToDataTable
-        ' throws when no row matches, so at least one of these groups must exist.
-        dt = dt.Select("ptgid in ('1','2','3')").CopyToDataTable
 
         If db.GetError <> "" Then
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "08", 3, 6, "0") & vbNewLine & db.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
         If Not IsNothing(dt) Then
+            ' Only groups 1, 2 and 3 are offered, matching the cases in CurrentUser. CopyToDataTable
+            ' throws when no row matches, so at least one of these groups must exist.
+            dt = dt.Select("ptgid in ('1','2','3')").CopyToDataTable
             cboPTGroup.DataSource = dt
             cboPTGroup.ValueMember = "PTGID"
             cboPTGroup.DisplayMember = "PTGROUPNAME"
