@@ -109,6 +109,7 @@ Partial Public Class UCUser
             End If
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "08", 3, 13, "0") + vbNewLine + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return False
         End Try
 
         ' A status change is checked only for a loaded user. Status 4 is refused when AbletoDelete
@@ -362,6 +363,7 @@ Partial Public Class UCUser
         Dim result As String = ptDB.GetResult(sqlstr, sqlparams.ToArray)
         If ptDB.GetError <> "" Then
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "08", 3, 21, 0) + vbNewLine + ptDB.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Return True
         End If
         If result = "" Then
             containUsercode = False
