@@ -42,10 +42,11 @@ Public Class UcProfile
         ' The argument is the picture URL built in the constructor.
         Dim param As String = e.Argument.ToString()
         Try
-            Dim wc As Net.WebClient = New Net.WebClient()
-            wc.Credentials = New Net.NetworkCredential(PtMod.picUser, PtMod.picPass)
-            Dim ms As System.IO.MemoryStream = New System.IO.MemoryStream(wc.DownloadData(param))
-            e.Result = ms
+            Using wc As Net.WebClient = New Net.WebClient()
+                wc.Credentials = New Net.NetworkCredential(PtMod.picUser, PtMod.picPass)
+                Dim ms As System.IO.MemoryStream = New System.IO.MemoryStream(wc.DownloadData(param))
+                e.Result = ms
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
