@@ -387,7 +387,7 @@ Public Class AcqClass
             strSQL &= " lib_ptagencies p,"
             strSQL &= " lib_ptemployee e,"
             strSQL &= " lib_ptuser u"
-            strSQL &= " WHERE p.positionid = e.positionid"
+            strSQL &= " WHERE p.agenciesid = e.agenciesid"
             strSQL &= " AND pt.memberid   = :userid"
             strSQL &= " and pt.memberid = u.memberid"
             strSQL &= " AND u.userid = e.userid"
