@@ -116,13 +116,10 @@ Public Class Agenciese
             strSQL += " values(  lib_ptagencies_seq.nextval, :initialthai, :initialeng,"
             strSQL += " :namethai, :nameeng, :parentid, :statusid, :agenciescode)"
 
-            ' The four name fields have their apostrophes doubled before binding, and AGENCIESCODE
-            ' does not. Lookups on namethai, like checkDuplicate, match the stored text only if
-            ' their input is doubled the same way.
-            params = New SQLParam() {New SQLParam(":initialthai", Replace(Me.InitialTH, "'", "''"), OracleDbType.Varchar2, 100), _
-                                      New SQLParam(":initialeng", Replace(Me.InitialEN, "'", "''"), OracleDbType.Varchar2, 100), _
-                                      New SQLParam(":namethai", Replace(Me.NameTH, "'", "''"), OracleDbType.Varchar2, 100), _
-                                      New SQLParam(":nameeng", Replace(Me.NameEN, "'", "''"), OracleDbType.Varchar2, 100), _
+            params = New SQLParam() {New SQLParam(":initialthai", Me.InitialTH, OracleDbType.Varchar2, 100), _
+                                      New SQLParam(":initialeng", Me.InitialEN, OracleDbType.Varchar2, 100), _
+                                      New SQLParam(":namethai", Me.NameTH, OracleDbType.Varchar2, 100), _
+                                      New SQLParam(":nameeng", Me.NameEN, OracleDbType.Varchar2, 100), _
                                       New SQLParam(":parentid", Me.ParentAGENCIES.ToString, OracleDbType.Varchar2, 100), _
                                       New SQLParam(":statusid", "1", OracleDbType.Varchar2, 100), _
                                       New SQLParam(":agenciescode", Me.AGENCIESCODE, OracleDbType.Varchar2, 100)}
@@ -154,10 +151,10 @@ Public Class Agenciese
             strSQL += " statusid = :statusid,"
             strSQL += " agenciescode = :agenciescode"
             strSQL += " where agenciesid = :agenciesid"
-            params = New SQLParam() {New SQLParam(":initialthai", Replace(Me.InitialTH, "'", "''"), OracleDbType.Varchar2, 100), _
-                                      New SQLParam(":initialeng", Replace(Me.InitialEN, "'", "''"), OracleDbType.Varchar2, 100), _
-                                      New SQLParam(":namethai", Replace(Me.NameTH, "'", "''"), OracleDbType.Varchar2, 100), _
-                                      New SQLParam(":nameeng", Replace(Me.NameEN, "'", "''"), OracleDbType.Varchar2, 100), _
+            params = New SQLParam() {New SQLParam(":initialthai", Me.InitialTH, OracleDbType.Varchar2, 100), _
+                                      New SQLParam(":initialeng", Me.InitialEN, OracleDbType.Varchar2, 100), _
+                                      New SQLParam(":namethai", Me.NameTH, OracleDbType.Varchar2, 100), _
+                                      New SQLParam(":nameeng", Me.NameEN, OracleDbType.Varchar2, 100), _
                                       New SQLParam(":parentid", Me.ParentAGENCIES.ToString, OracleDbType.Varchar2, 100), _
                                       New SQLParam(":statusid", Me.Statusid, OracleDbType.Varchar2, 100), _
                                       New SQLParam(":agenciescode", Me.AGENCIESCODE, OracleDbType.Varchar2, 100), _
