@@ -95,6 +95,7 @@ Public Class AuthFrmLanguageLink
         Dim db As New DbExecute
         db.Execute(strSQL)
         If db.GetError <> "" Then
+            MessageBox.Show(db.GetError)
             Exit Sub
         Else
             ' Rebinding both grids clears the ticks and shows each moved language on its new side.
@@ -129,6 +130,7 @@ Public Class AuthFrmLanguageLink
         Dim db As New DbExecute
         db.Execute(strSQL)
         If db.GetError <> "" Then
+            MessageBox.Show(db.GetError)
             Exit Sub
         Else
             LoadLanguage()
