@@ -236,11 +236,13 @@ Public Class AuthFrmLinkTag
     End Sub
 
     ''' <summary>
-    ''' Handles Click rather than CellClick, so the action depends on whichever cell is current when
-    ''' the grid is clicked.
+    ''' Handles Click rather than CellClick; only a click on a cell acts, on the cell that is then
+    ''' current.
     ''' </summary>
     Private Sub dgvLinkArticleTag_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgvLinkArticleTag.Click
         If dgvLinkArticleTag.CurrentCell Is Nothing Then Exit Sub
+        Dim pt As System.Drawing.Point = dgvLinkArticleTag.PointToClient(Control.MousePosition)
+        If dgvLinkArticleTag.HitTest(pt.X, pt.Y).Type <> DataGridViewHitTestType.Cell Then Exit Sub
         Select Case dgvLinkArticleTag.CurrentCell.ColumnIndex
             Case 0
                 If CBool(dgvLinkArticleTag.CurrentRow.Cells(0).Value) = False Then
