@@ -7,7 +7,7 @@ Public Class AuthFrmManageIndicator
     Private IndcCode As String = ""
     Private IndcPosition As String = ""
     Private Flag As String = "insert"
-    Private ReturnIndc As Boolean = True
+    Private ReturnIndc As Boolean = False
 
     ''' <summary>
     ''' manage_flag is "insert", "edit" or "view". For edit and view, tag_id, position and indc must
