@@ -118,9 +118,9 @@ Public Class AuthFrmManageLinkBib
 
     Private Sub cmbAuthType_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbAuthType.SelectedValueChanged
         If Flag = "insert" Then
-            ' In insert mode TypeID takes the position of the selected row, not its TYPEID value.
-            ' Position 0 is the "Select Type" row added first in LoadAuthType.
-            TypeID = cmbAuthType.SelectedIndex.ToString
+            ' In insert mode TypeID takes the TYPEID value of the selected row.
+            ' The "Select Type" row added first in LoadAuthType has id "0".
+            TypeID = Convert.ToString(cmbAuthType.SelectedValue)
         End If
         LoadAuthTag()
     End Sub
@@ -164,15 +164,17 @@ Public Class AuthFrmManageLinkBib
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
         Dim LnkTypeID As String = ""
         strSQL = "select LNKTYPEID from LIB_AUTHLINKTYPE "
-        strSQL &= " where TAGID = '" & Replace(cmbTagDetail.SelectedValue.ToString, "'", "''") & "'  "
+        strSQL &= " where TAGID = '" & Replace(Convert.ToString(cmbTagDetail.SelectedValue), "'", "''") & "'  "
         strSQL &= " and TYPEID = '" & Replace(TypeID, "'", "''") & "'"
         strSQL &= " order by LNKTYPEID ASC"
         Dim db As New DbExecute
         dt = db.GetRows(strSQL)
-        ' If zero or several link types match, LnkTypeID stays empty and the checks and statements
-        ' below run with an empty id.
+        ' If zero or several link types match, nothing is saved.
         If dt.Rows.Count = 1 Then
             LnkTypeID = dt.Rows(0)("LNKTYPEID").ToString
+        Else
+            MessageBox.Show(getMessage("ไม่พบประเภทการเชื่อมโยง"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
         End If
         ' The same field may not be linked under a different link type. Only "bib" and "article"
         ' build a query, and the match is case-sensitive.
@@ -192,18 +194,36 @@ Public Class AuthFrmManageLinkBib
             MessageBox.Show(getMessage("เขตข้อมูลสำหรับเชื่อมโยงซ้ำ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If
-        ' In edit mode the old row is found by the original BibTag and deleted, then the insert
-        ' below writes the current text. Changing the field therefore replaces the link rather
-        ' than adding a second one.
+        ' In edit mode the old row is found by the original link type and BibTag and deleted, then
+        ' the insert below writes the current text. Changing the field therefore replaces the link
+        ' rather than adding a second one.
         If Flag = "edit" Then
+            If LnkTypeID <> AuthLinkID OrElse txtBibTag.Text <> BibTag Then
+                Select Case ManageType
+                    Case "bib"
+                        strSQL = "select * from LIB_AUTHLINKTYPEBIB"
+                        strSQL &= " where BIBTAG = '" & Replace(txtBibTag.Text, "'", "''") & "'"
+                        strSQL &= " and LNKTYPEID = '" & Replace(LnkTypeID, "'", "''") & "'"
+                    Case "article"
+                        strSQL = "select * from LIB_AUTHLINKTYPEJN"
+                        strSQL &= " where JNTAG = '" & Replace(txtBibTag.Text, "'", "''") & "'"
+                        strSQL &= " and LNKTYPEID = '" & Replace(LnkTypeID, "'", "''") & "'"
+                End Select
+                Dim dtdup As New DbExecute
+                dt = dtdup.GetRows(strSQL)
+                If dt.Rows.Count > 0 Then
+                    MessageBox.Show(getMessage("รายการเชื่อมโยงซ้ำ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    Exit Sub
+                End If
+            End If
             Select Case ManageType
                 Case "bib"
                     strSQL = "delete from LIB_AUTHLINKTYPEBIB"
-                    strSQL &= " where LNKTYPEID = '" & Replace(LnkTypeID, "'", "''") & "'"
+                    strSQL &= " where LNKTYPEID = '" & Replace(AuthLinkID, "'", "''") & "'"
                     strSQL &= " and bibtag = '" & Replace(BibTag, "'", "''") & "' "
                 Case "article"
                     strSQL = "delete from LIB_AUTHLINKTYPEJN"
-                    strSQL &= " where LNKTYPEID = '" & Replace(LnkTypeID, "'", "''") & "'"
+                    strSQL &= " where LNKTYPEID = '" & Replace(AuthLinkID, "'", "''") & "'"
                     strSQL &= " and jntag = '" & Replace(BibTag, "'", "''") & "' "
             End Select
             Dim dels As New DbExecute
@@ -237,8 +257,26 @@ Public Class AuthFrmManageLinkBib
             End Select
             Dim istm As New DbExecute
             Call istm.Execute(strSQL)
+            If istm.GetError <> "" Then Throw New Exception(istm.GetError)
         Catch ex As Exception
             Dim dbg As String = ""
+            If Flag = "edit" Then
+                Select Case ManageType
+                    Case "bib"
+                        strSQL = "insert into LIB_AUTHLINKTYPEBIB(LNKTYPEID, BIBTAG)"
+                        strSQL &= " values('" & Replace(AuthLinkID, "'", "''") & "', '" & Replace(BibTag, "'", "''") & "')"
+                    Case "article"
+                        strSQL = "insert into LIB_AUTHLINKTYPEJN(LNKTYPEID, JNTAG)"
+                        strSQL &= " values('" & Replace(AuthLinkID, "'", "''") & "', '" & Replace(BibTag, "'", "''") & "')"
+                End Select
+                Try
+                    Dim rstm As New DbExecute
+                    Call rstm.Execute(strSQL)
+                Catch
+                End Try
+            End If
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End Try
         ReturnLinkBib = True
         Me.DialogResult = Windows.Forms.DialogResult.OK

@@ -169,4 +169,20 @@ Partial Public Class PolicyJobTests
         Assert.Equal("1", Scalar("select authflag from lib_language where langcode=:c", New SQLParam(":c", code)))
         form.Close()
     End Sub
+
+    <Fact>
+    Public Sub M26_AnEditedLinkToAnotherAuthorityTagReplacesTheOldLink()
+        db.Execute("delete from lib_authlinktypebib where bibtag in ('796', '797')")
+        db.Execute("insert into lib_authlinktypebib (lnktypeid, bibtag) values ('1', '796')")
+        ' As the link screen's edit column opens it: type, link type, authority tag and field of the row.
+        Dim link As New PolicyManagement.AuthFrmManageLinkBib("bib", "edit", "1", "1", "100", "796", "")
+        link.Show()
+        Session.Find(Of ComboBox)(link, "cmbTagDetail").SelectedValue = "110"
+        Session.Find(Of TextBox)(link, "txtBibTag").Text = "797"
+        Session.Find(Of Button)(link, "btnOK").PerformClick()
+        Assert.Equal(DialogResult.OK, link.DialogResult)
+        Assert.Equal("0", Scalar("select count(*) from lib_authlinktypebib where bibtag='796'"))
+        Assert.Equal("2", Scalar("select lnktypeid from lib_authlinktypebib where bibtag='797'"))
+        link.Close()
+    End Sub
 End Class
