@@ -103,6 +103,7 @@ Public Class AuthFrmManagePolicy
                         rbRepeat.Checked = False
                         Repeatable = "0"
                 End Select
+                txtTagID.Enabled = False
         End Select
     End Sub
 
