@@ -155,8 +155,8 @@ Public Class AuthFrmManageSubfield
 
     End Function
     ''' <summary>
-    ''' The row is matched on the TagID and SubfieldCode fields, not the tag_id parameter. Any
-    ''' exception gives False instead of propagating.
+    ''' The row is matched on the TagID and SubfieldCode fields, not the tag_id parameter. A
+    ''' database error or any exception gives False instead of propagating.
     ''' </summary>
     Function EditSubfield(ByVal tag_id As String, ByVal subfield As String, ByVal repeatable As String, ByVal description As String, ByVal author_flag As String, ByVal subject_flag As String, ByVal series_flag As String) As Boolean
         Dim bResult As Boolean
@@ -173,7 +173,7 @@ Public Class AuthFrmManageSubfield
             strSQL &= " where TAGID = '" & Replace(TagID, "'", "''") & "' "
             strSQL &= " and SUBFIELD = '" & Replace(SubfieldCode, "'", "''") & "'"
             db.Execute(strSQL)
-            bResult = True
+            bResult = (db.GetError = "")
 
         Catch ex As Exception
         End Try
@@ -246,6 +246,10 @@ Public Class AuthFrmManageSubfield
                 End If
 
                 reVal = EditSubfield(txtTagID.Text, txtSubfield.Text, vRepeat, txtDescription.Text, vNameFlag, vSubjectFlag, vSeriesFlag)
+                If Not reVal Then
+                    MessageBox.Show("ไม่สามารถบันทึกข้อมูลได้")
+                    Exit Sub
+                End If
                 Me.DialogResult = DialogResult.OK
 
             Case "view" ' ดูข้อมูลเขตข้อมูลย่อย
