@@ -25,6 +25,8 @@ Public Class CellServiceAPI
         ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
         WebClient.Proxy.Credentials = CredentialCache.DefaultCredentials
 
+        WebClient.QueryString.Clear()
+        WebClient.Headers.Clear()
         WebClient.QueryString.Add("start_period", String.Format("{0}", Date_Per))
         WebClient.QueryString.Add("end_period", String.Format("{0}", Date_Per))
         WebClient.QueryString.Add("currency", String.Format("{0}", Currency))
