@@ -10,10 +10,11 @@ Public Class DlgAddCurrency
     Public Property CurrencyID As Integer
 
     Private Sub tbxExchange_Leave(sender As Object, e As EventArgs) Handles tbxExchange.Leave
-        If tbxExchange.TextLength <> 0 Then
+        Dim rate As Decimal
+        If tbxExchange.TextLength <> 0 AndAlso Decimal.TryParse(tbxExchange.Text, rate) Then
             ' Stores the text with grouping, e.g. 1234.5 becomes "1,234.50", and this formatted
             ' text is what gets saved.
-            tbxExchange.Text = Format(CDec(tbxExchange.Text), "#,##0.00")
+            tbxExchange.Text = Format(rate, "#,##0.00")
         End If
     End Sub
     Private Sub tbxPerunit_KeyPress(sender As Object, e As KeyPressEventArgs) Handles tbxPerunit.KeyPress, tbxExchange.KeyPress
