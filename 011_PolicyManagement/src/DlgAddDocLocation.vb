@@ -90,6 +90,7 @@ Public Class DlgAddDocLocation
                     trans = dbConn.Conn.BeginTransaction
                     cmd.Transaction = trans
 
+                    Try
                     For Each dgvr As DataGridViewRow In dgvLocation.Rows
                         If CBool(dgvr.Cells(0).Value) Then
                             ' strDocid now holds the target branch id, not the source branch id.
@@ -139,15 +140,20 @@ Public Class DlgAddDocLocation
                     Next
                     ' Inserts for every ticked branch commit together in this one transaction.
                     trans.Commit()
+                    Catch
+                        trans.Rollback()
+                        dbConn.CloseConn()
+                        Throw
+                    End Try
 
                     dbConn.CloseConn()
 
+                    MessageBox.Show(Me.getMessage("บันทึกข้อมูลเรียบร้อยแล้ว"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+
+                    Me.DialogResult = Windows.Forms.DialogResult.OK
+                    Me.Close()
                 End If
             End If
-            MessageBox.Show(Me.getMessage("บันทึกข้อมูลเรียบร้อยแล้ว"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
-
-            Me.DialogResult = Windows.Forms.DialogResult.OK
-            Me.Close()
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 2, 1) + vbCrLf + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
