@@ -144,8 +144,8 @@ Public Class DlgBudgetDetail
     End Sub
 
     ''' <summary>
-    ''' Shared by btnSave and save. UpdateUnitpolicy returns True whenever the unit row was read,
-    ''' because getParent reports its own errors.
+    ''' Shared by btnSave and save. UpdateUnitpolicy returns True when the unit row was read and
+    ''' getParent reported no error; getParent reports its own errors.
     ''' </summary>
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click, save.Click
         Try
@@ -178,7 +178,9 @@ Public Class DlgBudgetDetail
             upid = dt.Rows(0)("upid").ToString
             parent = dt.Rows(0)("parentup").ToString
 
-            Call getParent(parent, yr)
+            If getParent(parent, yr) <> 0 Then
+                Return False
+            End If
 
             Return True
         Catch ex As Exception
@@ -189,19 +191,20 @@ Public Class DlgBudgetDetail
 
     ''' <summary>
     ''' Moves the difference between the unit's stored amount and the typed amount from or to the
-    ''' parent, and writes transactions and a history row inside one Oracle transaction. Every path
-    ''' returns 0.
+    ''' parent, and writes transactions and a history row inside one Oracle transaction. It returns
+    ''' 1 when an error was reported and 0 otherwise.
     ''' </summary>
     Private Function getParent(ByVal parent As String, ByVal year As String) As Integer
+        Dim dbExec As New BelsaVik.Database.DbExecute
+        Dim oraTrnax As OracleTransaction = Nothing
         Try
             Dim staffid As Integer = CInt(BelsaVik.Member.Users.UserID)
             Dim dt_server As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True)
             Dim serverTime As String = objPolicy.GetServerTime()
-            Dim dbExec As New BelsaVik.Database.DbExecute
             Dim oraCmd As OracleCommand
             If dbExec.OpenConn() Then
                 oraCmd = dbExec.Conn.CreateCommand()
-                Dim oraTrnax As OracleTransaction = dbExec.Conn.BeginTransaction()
+                oraTrnax = dbExec.Conn.BeginTransaction()
                 oraCmd.Transaction = oraTrnax
 
                 strSQL = ("select u.unitnamethai,uc.upid,uc.parentup,b.year,uc.amount,uc.balance,uc.balancetemp,u.unitlevel,u.unitid,u.unitcode from lib_acqunitpolicy uc,lib_acqunit u ,lib_acqbudget b where u.unitid=uc.unitid and uc.budgetid=b.budgetid and uc.upid =:upid order by uc.upid")
@@ -237,6 +240,8 @@ Public Class DlgBudgetDetail
                     ' write.
                     If p_amount <= 0 Then
                         MessageBox.Show(Me.getMessage("ไม่สามารถจัดสรรงบประมาณได้ เนื่องจากงบประมาณหลักยังไม่ได้รับการจัดสรรงบประมาณ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        oraTrnax.Rollback()
+                        dbExec.CloseConn()
                         Return 0
                     End If
 
@@ -269,7 +274,7 @@ Public Class DlgBudgetDetail
                     ' balancetemp. Example: parent balance 10,000 and new amount 3,000 leave the
                     ' parent at 7,000 and the unit at 3,000 / 3,000 / 3,000.
                     If amount1 = 0 Then
-                        If p_amount < amount Then
+                        If p_balance < amount Then
                         Else
                             ' Nothing for the amount leaves the parent's amount column as it is,
                             ' so only its balances change.
@@ -334,7 +339,7 @@ Public Class DlgBudgetDetail
 
                             UpdateUnitBalance(oraCmd, upid1, amount2, balance2, balancetemp2)
 
-                            strSQL = objPolicy.INSERT_TRANSACTION("", upid1, unitid1, _budgetid, add_balance, "25", "", unitcode1, "", oraCmd)
+                            strSQL = objPolicy.INSERT_TRANSACTION("", upid1, unitid1, _budgetid, add_balance, "25", "", p_unitcode, "", oraCmd)
                             oraCmd.CommandText = strSQL
                             oraCmd.ExecuteNonQuery()
                         ElseIf amount = amount1 Then
@@ -376,8 +381,12 @@ Public Class DlgBudgetDetail
             Return 0
 
         Catch ex As Exception
+            If oraTrnax IsNot Nothing Then
+                oraTrnax.Rollback()
+                dbExec.CloseConn()
+            End If
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", FormID, 3, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            Return 0
+            Return 1
         End Try
     End Function
 
@@ -486,7 +495,7 @@ Public Class DlgBudgetDetail
                         End If
                     ElseIf CDbl(txtAmount.Text) < amount Then
                         add_balance = amount - CDbl(txtAmount.Text)
-                        If add_balance < p_balance Then
+                        If add_balance > balance Then
                             MessageBox.Show(Me.getMessage("งบประมาณหลักไม่เพียงพอต่อการจัดสรร"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                             txtAmount.Text = amount.ToString("#,##0.00")
                             txtBalance.Text = balance.ToString("#,##0.00")
@@ -579,7 +588,7 @@ Public Class DlgBudgetDetail
 
                             If CDbl(txtAmount.Text) < amount Then
                                 add_balance = amount - CDbl(txtAmount.Text)
-                                If add_balance < p_balance Then
+                                If add_balance > balance Then
                                     MessageBox.Show(Me.getMessage("งบประมาณหลักไม่เพียงพอต่อการจัดสรร"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                                     txtAmount.Text = amount.ToString("#,##0.00")
                                     txtBalance.Text = balance.ToString("#,##0.00")
