@@ -50,6 +50,7 @@ Public Class DlgBudgetTransferDialog
         _FromNameENG = nameeng
         _FromCode = code
         _FromUPID = fromUPID
+        _FromYear = year
         txtFromBalanceTemp.Text = _FromBalanceTemp
         txtFromNameENG.Text = _FromNameENG
         txtFromNameTH.Text = _FromNameTH & " " & _FromYear
@@ -147,17 +148,22 @@ Public Class DlgBudgetTransferDialog
         BelsaVik.PicParameter.loadFtpPath("3", True, picPath, picUsername, picPwd, "")
 
         Dim filepath As String = txtPath.Text
+        Dim attachname As String = ""
+        Dim uploadedUrl As String = ""
 
         If filepath.Trim <> "" Then
 
             If System.IO.File.Exists(filepath.Trim) Then
                 fi = New IO.FileInfo(filepath)
 
-                Dim up As New System.Net.WebClient()
+                Using up As New System.Net.WebClient()
 
-                up.Credentials = New System.Net.NetworkCredential(picUsername, picPwd)
-                up.UploadFile(picPath & "/approve/transfer/" & textgenid & fi.Extension, filepath)
+                    up.Credentials = New System.Net.NetworkCredential(picUsername, picPwd)
+                    up.UploadFile(picPath & "/approve/transfer/" & textgenid & fi.Extension, filepath)
 
+                End Using
+                attachname = textgenid & fi.Extension
+                uploadedUrl = picPath & "/approve/transfer/" & attachname
             End If
         End If
 
@@ -216,11 +222,11 @@ Public Class DlgBudgetTransferDialog
                     sqlComm.CommandText = strSQL
                     sqlComm.ExecuteNonQuery()
 
-                    strSQL = objPolicy.INSERT_TRANSACTION("", _FromUPID, _FROMUNIT, _FromBudgetID, transferamounts, "5", textgenid & fi.Extension, _TOCode, "", sqlComm)
+                    strSQL = objPolicy.INSERT_TRANSACTION("", _FromUPID, _FROMUNIT, _FromBudgetID, transferamounts, "5", attachname, _TOCode, "", sqlComm)
                     sqlComm.CommandText = strSQL
                     sqlComm.ExecuteNonQuery()
 
-                    strSQL = objPolicy.INSERT_TRANSACTION("", _ToUPID, _TOUNITID, _ToBudgetID, transferamounts, "6", textgenid & fi.Extension, _FromCode, "", sqlComm)
+                    strSQL = objPolicy.INSERT_TRANSACTION("", _ToUPID, _TOUNITID, _ToBudgetID, transferamounts, "6", attachname, _FromCode, "", sqlComm)
                     sqlComm.CommandText = strSQL
                     sqlComm.ExecuteNonQuery()
 
@@ -235,6 +241,9 @@ Public Class DlgBudgetTransferDialog
 
                 Catch ex As Exception
                     sqlTrans.Rollback()
+                    If uploadedUrl <> "" Then
+                        DeleteUploadedFile(uploadedUrl)
+                    End If
 
                     MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", moduleId, funcId, FormID) + vbNewLine + ex.Message, "", MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Exclamation)
 
@@ -248,6 +257,16 @@ Public Class DlgBudgetTransferDialog
         End With
 
     End Function
+    Private Sub DeleteUploadedFile(ByVal url As String)
+        Try
+            Dim req As System.Net.FtpWebRequest = CType(System.Net.WebRequest.Create(url), System.Net.FtpWebRequest)
+            req.Method = System.Net.WebRequestMethods.Ftp.DeleteFile
+            req.Credentials = New System.Net.NetworkCredential(picUsername, picPwd)
+            Using res As System.Net.WebResponse = req.GetResponse()
+            End Using
+        Catch
+        End Try
+    End Sub
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
 
         Me.DialogResult = Windows.Forms.DialogResult.Retry
