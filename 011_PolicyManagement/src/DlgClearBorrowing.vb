@@ -136,6 +136,10 @@ Public Class DlgClearBorrowing
                 If dr.Cells("Colcheck").Value = True Then
                     bramount = CDbl(dr.Cells("Colpay").Value.ToString)
                     bramountCal = CDbl(dr.Cells("Colboramount").Value.ToString)
+                    If bramount < 0 OrElse bramount > bramountCal Then
+                        MessageBox.Show(getMessage("รายการที่ {0} จำนวนเงินคืนไม่ถูกต้อง", dr.Cells("Colno").Value.ToString), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        Return False
+                    End If
                     rUpid = dr.Cells("Colborrower").Value.ToString
                     sUpid = dr.Cells("Collender").Value.ToString
 
@@ -146,6 +150,7 @@ Public Class DlgClearBorrowing
                         ' committed stay posted.
                         Dim frmTrans As OracleTransaction = objDB.Conn.BeginTransaction
                         frmcmd.Transaction = frmTrans
+                        Try
 
                         'records of borrower
                         Dim strUnitid As String = ""
@@ -171,6 +176,7 @@ Public Class DlgClearBorrowing
                         strSQL &= " and b.budgetid=:p1"
                         strSQL &= " and b.copyflag=1"
                         Dim ada As New OracleDataAdapter(BuildCommand(frmcmd, strSQL, strUnitid, _curBudgetid))
+                        lDt.Clear()
                         ada.Fill(lDt)
                         lUp = lDt.Rows(0)("upid").ToString
                         lUnit = lDt.Rows(0)("unitid").ToString
@@ -182,12 +188,16 @@ Public Class DlgClearBorrowing
                         'ว่ามีเงินในประเภทประมาณนี้พอหรือไม่
                         If lamount <= 0 Then
                             MessageBox.Show(getMessage("ไม่มีเงินคงเหลือในการทำรายการคืนงบประมาณ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                            frmTrans.Rollback()
+                            objDB.CloseConn()
                             Return False
                         End If
                         ' The borrower's allocation must cover the whole borrowed amount from
                         ' Colboramount, even when a smaller repayment was entered.
                         If lamount < bramountCal Then
                             MessageBox.Show(getMessage("เงินที่ได้รับจัดสรรไม่เพียงพอต่อการคืนงบประมาณ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                            frmTrans.Rollback()
+                            objDB.CloseConn()
                             Return False
                         End If
 
@@ -217,6 +227,7 @@ Public Class DlgClearBorrowing
                         strSQL &= " and b.budgetid=:p1"
                         strSQL &= " and b.copyflag=1"
                         Dim ada2 As New OracleDataAdapter(BuildCommand(frmcmd, strSQL, strUnitid2, _curBudgetid))
+                        bDt.Clear()
                         ada2.Fill(bDt)
                         bUp = bDt.Rows(0)("upid").ToString
                         bUnit = bDt.Rows(0)("unitid").ToString
@@ -294,6 +305,11 @@ Public Class DlgClearBorrowing
                         BuildCommand(frmcmd, strSQL, bramount, rUpid, sUpid).ExecuteNonQuery()
 
                         frmTrans.Commit()
+                        Catch
+                            frmTrans.Rollback()
+                            objDB.CloseConn()
+                            Throw
+                        End Try
                         objDB.CloseConn()
 
                     End If
@@ -544,7 +560,7 @@ Public Class DlgClearBorrowing
                 Exit Sub
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
     End Sub

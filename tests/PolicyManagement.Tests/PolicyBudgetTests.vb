@@ -308,6 +308,30 @@ Partial Public Class PolicyJobTests
     End Sub
 
     <Fact>
+    Public Sub M18_TwoLoansTickedTogetherAreEachRepaidToTheirOwnLender()
+        Dim k = LentTheYearBefore()
+        ' The arts faculty also borrowed 500 from the library in the year before.
+        Dim before = (CLng(k("budget")) - 1).ToString
+        db.Execute("insert into lib_acqunitpolicy (budgetid, unitid, parentup, amount, balance, balancetemp, status, lendflag) values (:b, 1, 0, 100000, 100000, 100000, 0, 1)", New SQLParam(":b", before))
+        Dim lib0 = Scalar("select upid from lib_acqunitpolicy where budgetid = :b and unitid = 1", New SQLParam(":b", before))
+        db.Execute("insert into lib_acqborrowing (borid, borcode, borrower, lender, boramount, borstatus, bortype, officerid, payflag) values (:id, :code, :r, :l, 500, 1, 1, 1, 0)",
+                   New SQLParam(":id", (800 + CLng(before)).ToString), New SQLParam(":code", (800 + CLng(before)).ToString), New SQLParam(":r", k("ART0")), New SQLParam(":l", lib0))
+        Dim form As New PolicyManagement.FrmBudgetManagement(k("year"), k("budget"), "0")
+        form.Show()
+        Dim tree = Session.Find(Of TreeView)(form, "trvBudget")
+        tree.SelectedNode = Nodes(tree).First(Function(n) CStr(n.Tag) = k("ART"))
+        InDialog(Of PolicyManagement.DlgClearBorrowing)(BudgetMenu(form, "msBorrowing"),
+            Sub(d)
+                For Each r As DataGridViewRow In Session.Find(Of DataGridView)(d, "dgvBorrow").Rows
+                    r.Cells("Colcheck").Value = True
+                Next
+            End Sub)
+        Dim balance = Function(unit As String) Val(Scalar("select balance from lib_acqunitpolicy where upid = :u", New SQLParam(":u", k(unit))))
+        Assert.Equal({17740.0, 31760.0, 100500.0}, {balance("ART"), balance("SCI"), balance("LIB")})
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub M18_TheTreeStaysWholeAfterAUnitsDetailsAreSaved()
         Dim k = LentTheYearBefore()
         Dim form As New PolicyManagement.FrmBudgetManagement(k("year"), k("budget"), "0")
