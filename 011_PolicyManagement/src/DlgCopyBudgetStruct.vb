@@ -40,9 +40,9 @@ Public Class DlgCopyBudgetStruct
     End Sub
 
     Private Sub btnViewStruct_Click(sender As System.Object, e As System.EventArgs) Handles btnViewStruct.Click
-        Dim dlg As Form
-        dlg = New DlgBudgetStruct(Me.txtSourceYear.Text, _sourceBudgetid, _sourceStatus)
-        dlg.ShowDialog()
+        Using dlg As Form = New DlgBudgetStruct(Me.txtSourceYear.Text, _sourceBudgetid, _sourceStatus)
+            dlg.ShowDialog()
+        End Using
     End Sub
 
     Private Sub btnCancel_Click(sender As System.Object, e As System.EventArgs) Handles btnCancel.Click
@@ -70,8 +70,7 @@ Public Class DlgCopyBudgetStruct
                     dbExe.Execute(strSQL)
                 End If
             Else
-                Dim dlg As Form
-                dlg = New DlgBorrowingDetail(_sourceBudgetid)
+                Using dlg As Form = New DlgBorrowingDetail(_sourceBudgetid)
                 If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     strSQL = "SELECT U.UNITID FROM LIB_ACQUNITPOLICY UC,LIB_ACQBUDGET B,LIB_ACQUNIT U " & _
                          "WHERE UC.BUDGETID=" & _sourceBudgetid & " AND U.PARENTUNIT=0 AND UC.BUDGETID=B.BUDGETID AND UC.UNITID=U.UNITID"
@@ -81,6 +80,7 @@ Public Class DlgCopyBudgetStruct
                         dbExe.Execute(strSQL)
                     End If
                 End If
+                End Using
             End If
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
