@@ -100,10 +100,12 @@ Public Class DlgCopyBudgetStruct2
                         strSQL = "UPDATE LIB_ACQBUDGET SET COPYFLAG=1 WHERE BUDGETID= :budgetid"
                         objType.Execute(strSQL, New SQLParam(":budgetid", _targetBudgetid, OracleDbType.Varchar2, 100))
                     End If
+                Else
+                    Exit Sub
                 End If
             End If
-            ' Reached both when the copy ran and when the borrowing dialog was closed without OK,
-            ' so the caller sees OK in both cases.
+            ' Reached only when the copy ran. Closing the borrowing dialog without OK leaves this
+            ' dialog open.
             Me.DialogResult = DialogResult.OK
             Me.Close()
         Catch ex As Exception
@@ -140,14 +142,15 @@ Public Class DlgCopyBudgetStruct2
     ''' <param name="oldpt">parent unit id</param>
     ''' <returns>Success or failure after executing the command</returns>
     Private Function GetPastBudget(ByVal OldBudget As Integer, ByVal NewBudget As String, ByVal oldpt As String) As Boolean
+        Dim objTF As New DbExecute()
+        Dim trans As OracleTransaction = Nothing
         Try
-            Dim objTF As New DbExecute()
             ' If the connection does not open, nothing is copied.
             If objTF.OpenConn Then
                 Dim cmd As OracleCommand = objTF.Conn.CreateCommand
                 ' Every insert and update below runs in this one transaction. It is committed only
                 ' after both loops finish, and an exception skips the commit.
-                Dim trans As OracleTransaction = objTF.Conn.BeginTransaction
+                trans = objTF.Conn.BeginTransaction
                 cmd.Transaction = trans
 
                 'copy parent unit
@@ -194,24 +197,26 @@ Public Class DlgCopyBudgetStruct2
                     strSQL += " , " & dr("userid").ToString() & ", 0, 0"
                     strSQL += " , " & dr("lendflag").ToString() & ", " & dr("transferflag").ToString()
                     ' PARENTUP is written as 0 here and relinked by the update at the end of this
-                    ' loop.
+                    ' loop when the parent has a row in the new budget.
                     strSQL += " ,0,0,0," & dr("officerid").ToString() & "," & dr("rootparent").ToString() & ")"
                     cmd.CommandText = strSQL
                     cmd.ExecuteNonQuery()
                     Dim reader As OracleDataReader
 
-                    ' Takes the highest UPID in the whole table as the row just inserted. The
-                    ' update below also filters on unitid, so it changes nothing if another row
-                    ' holds the maximum.
-                    strSQL = "SELECT MAX(UPID) AS UPID FROM LIB_ACQUNITPOLICY"
+                    ' Takes the highest UPID of this unit in the new budget as the row just
+                    ' inserted.
+                    strSQL = "SELECT MAX(UPID) AS UPID FROM LIB_ACQUNITPOLICY WHERE BUDGETID= :budgetid AND UNITID= :unitid"
                     Dim uidsd As String = ""
                     cmd.CommandText = strSQL
+                    cmd.Parameters.Add("budgetid", NewBudget)
+                    cmd.Parameters.Add("unitid", dr("unitid").ToString())
                     reader = cmd.ExecuteReader()
                     If reader.HasRows Then
                         reader.Read()
                         uidsd = reader("upid").ToString()
                     End If
                     reader.Close()
+                    cmd.Parameters.Clear()
 
                     ' The parent comes from the unit master table, not from the source budget's
                     ' policy rows.
@@ -228,7 +233,8 @@ Public Class DlgCopyBudgetStruct2
 
                     strSQL = "select upid from lib_acqunitpolicy where "
                     strSQL += " unitid=" & upunitid & " and budgetid=" & NewBudget & ""
-                    ' Stays empty when the parent unit has no row in the new budget.
+                    ' Stays empty when the parent unit has no row in the new budget, and then
+                    ' PARENTUP stays 0.
                     Dim updupid As String = ""
                     cmd.CommandText = strSQL
                     reader = cmd.ExecuteReader()
@@ -238,10 +244,12 @@ Public Class DlgCopyBudgetStruct2
                     End If
                     reader.Close()
 
-                    strSQL = "update lib_acqunitpolicy set parentup=" & updupid & ""
-                    strSQL += " where upid=" & uidsd & " and unitid=" & dr("unitid").ToString()
-                    cmd.CommandText = strSQL
-                    cmd.ExecuteNonQuery()
+                    If updupid <> "" Then
+                        strSQL = "update lib_acqunitpolicy set parentup=" & updupid & ""
+                        strSQL += " where upid=" & uidsd & " and unitid=" & dr("unitid").ToString()
+                        cmd.CommandText = strSQL
+                        cmd.ExecuteNonQuery()
+                    End If
                 Next
 
                 trans.Commit()
@@ -249,10 +257,15 @@ Public Class DlgCopyBudgetStruct2
             End If
 
         Catch ex As Exception
+            If objTF.Conn IsNot Nothing AndAlso objTF.Conn.State = ConnectionState.Open Then
+                If trans IsNot Nothing Then trans.Rollback()
+                objTF.CloseConn()
+            End If
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", FormID, 3, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Return False
         End Try
-        ' Reached on every path, including after the catch and when the connection did not open,
-        ' so callers always get True.
+        ' Reached when the copy finished and when the connection did not open, so those paths
+        ' return True.
         Return True
     End Function
 
