@@ -145,7 +145,7 @@ Public Class DlgItemTransaction
                         strSQL &= " AND LOWER(bib.author) like LOWER('%" & objPolicy.ReTextToInsert(keyword) & "%') "
 
                     Case 2 'ISBN
-                        strSQL &= " AND bib.isbn like LOWER('%" & objPolicy.ReTextToInsert(keyword) & "%') "
+                        strSQL &= " AND LOWER(bib.isbn) like LOWER('%" & objPolicy.ReTextToInsert(keyword) & "%') "
 
                     Case 3 'สำนักพิมพ์
                         strSQL &= " AND LOWER(NVL(v.VDNAMETH,v.VDNAMEENG)) like LOWER('%" & objPolicy.ReTextToInsert(keyword) & "%') "
@@ -384,7 +384,7 @@ Public Class DlgItemTransaction
     End Sub
 
     Private Sub btnSearch_Click(sender As Object, e As System.EventArgs) Handles btnSearch.Click
-        QueryItem(cmblocation.SelectedValue.ToString, cmbSearchStatus.SelectedValue.ToString, cmbSearchType.SelectedIndex, txtSearch.Text)
+        QueryItem(cmblocation.SelectedValue.ToString, If(cmbSearchStatus.SelectedValue, "9999").ToString, cmbSearchType.SelectedIndex, txtSearch.Text)
         Load_itemTransaction(0)
 
     End Sub
@@ -454,7 +454,7 @@ Public Class DlgItemTransaction
         Select Case e.KeyCode
             Case Keys.Return
                 Me.Cursor = Cursors.WaitCursor
-                QueryItem(cmblocation.SelectedValue.ToString, cmbSearchStatus.SelectedValue.ToString, cmbSearchType.SelectedIndex, txtSearch.Text)
+                QueryItem(cmblocation.SelectedValue.ToString, If(cmbSearchStatus.SelectedValue, "9999").ToString, cmbSearchType.SelectedIndex, txtSearch.Text)
                 Load_itemTransaction(0)
                 Me.Cursor = Cursors.Default
         End Select
