@@ -412,6 +412,7 @@ Public Class DlgSelectBudget2
         If Not _isView Then
             ' Cells 2 and 3 are the remaining and estimated balances. The unit is refused if
             ' either one parses to zero.
+            If tgvBudget.CurrentNode Is Nothing Then Exit Sub
             If CDbl(tgvBudget.CurrentNode.Cells(2).Value.ToString) = 0 OrElse CDbl(tgvBudget.CurrentRow.Cells(3).Value.ToString) = 0 Then
                 MessageBox.Show(getMessage("ไม่สามารถใช้งบประมาณนี้ได้ เนื่องจากไม่มีงบประมาณคงเหลือ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
@@ -429,6 +430,7 @@ Public Class DlgSelectBudget2
 
     Private Sub tgvBudget_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles tgvBudget.CellDoubleClick
         If Not _isView Then
+            If tgvBudget.CurrentNode Is Nothing Then Exit Sub
             If CDbl(tgvBudget.CurrentNode.Cells(2).Value.ToString) = 0 OrElse CDbl(tgvBudget.CurrentRow.Cells(3).Value.ToString) = 0 Then
                 MessageBox.Show(getMessage("ไม่สามารถใช้งบประมาณนี้ได้ เนื่องจากไม่มีงบประมาณคงเหลือ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
