@@ -114,10 +114,10 @@ Friend Class Edulevel
             qryString &= " levelnamethai,levelnameeng, levelstatus)"
             qryString &= " values(  lib_edulevel_seq.nextval , :levelinitialthai, :levelinitialeng,"
             qryString &= " :levelnamethai, :levelnameeng, :levelstatus)"
-            Dim oParams As SQLParam() = {New SQLParam(":levelinitialthai", Replace(InitialTH, "'", "''"), OracleDbType.Varchar2, 100), _
-                                         New SQLParam(":levelinitialeng", Replace(InitialEN, "'", "''"), OracleDbType.Varchar2, 100), _
-                                         New SQLParam(":levelnamethai", Replace(NameTH, "'", "''"), OracleDbType.Varchar2, 100), _
-                                         New SQLParam(":levelnameeng", Replace(NameEN, "'", "''"), OracleDbType.Varchar2, 100), _
+            Dim oParams As SQLParam() = {New SQLParam(":levelinitialthai", InitialTH, OracleDbType.Varchar2, 100), _
+                                         New SQLParam(":levelinitialeng", InitialEN, OracleDbType.Varchar2, 100), _
+                                         New SQLParam(":levelnamethai", NameTH, OracleDbType.Varchar2, 100), _
+                                         New SQLParam(":levelnameeng", NameEN, OracleDbType.Varchar2, 100), _
                                          New SQLParam(":levelstatus", "1", OracleDbType.Varchar2, 100)}
             Dim DB As New DbExecute
             DB.Execute(qryString, oParams)
@@ -144,10 +144,10 @@ Friend Class Edulevel
             qryString &= " levelnamethai = :levelnamethai,"
             qryString &= " levelnameeng = :levelnameeng"
             qryString &= " where levelid = :levelid"
-            Dim oParams As SQLParam() = {New SQLParam(":levelinitialthai", Replace(InitialTH, "'", "''"), OracleDbType.Varchar2, 100), _
-                                         New SQLParam(":levelinitialeng", Replace(InitialEN, "'", "''"), OracleDbType.Varchar2, 100), _
-                                         New SQLParam(":levelnamethai", Replace(NameTH, "'", "''"), OracleDbType.Varchar2, 100), _
-                                         New SQLParam(":levelnameeng", Replace(NameEN, "'", "''"), OracleDbType.Varchar2, 100), _
+            Dim oParams As SQLParam() = {New SQLParam(":levelinitialthai", InitialTH, OracleDbType.Varchar2, 100), _
+                                         New SQLParam(":levelinitialeng", InitialEN, OracleDbType.Varchar2, 100), _
+                                         New SQLParam(":levelnamethai", NameTH, OracleDbType.Varchar2, 100), _
+                                         New SQLParam(":levelnameeng", NameEN, OracleDbType.Varchar2, 100), _
                                          New SQLParam(":levelid", levelid.ToString, OracleDbType.Varchar2, 100)}
             Dim DB As New DbExecute
             DB.Execute(qryString, oParams)
