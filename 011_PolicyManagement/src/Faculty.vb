@@ -116,10 +116,10 @@ Public Class Faculty
             strSQL += " :facultynamethai, :facultynameeng, :facultystatus)"
 
             lstP = New BelsaVik.Database.SQLParam() {
-                New BelsaVik.Database.SQLParam(":facultyinitialthai", Replace(InitialTH, "'", "''"), Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100),
-                New BelsaVik.Database.SQLParam(":facultyinitialeng", Replace(InitialEN, "'", "''"), Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100),
-                New BelsaVik.Database.SQLParam(":facultynamethai", Replace(NameTH, "'", "''"), Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100),
-                New BelsaVik.Database.SQLParam(":facultynameeng", Replace(NameEN, "'", "''"), Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100),
+                New BelsaVik.Database.SQLParam(":facultyinitialthai", InitialTH, Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100),
+                New BelsaVik.Database.SQLParam(":facultyinitialeng", InitialEN, Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100),
+                New BelsaVik.Database.SQLParam(":facultynamethai", NameTH, Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100),
+                New BelsaVik.Database.SQLParam(":facultynameeng", NameEN, Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100),
                 New BelsaVik.Database.SQLParam(":facultystatus", Statusid.ToString, Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100)}
 
             dblib = New BelsaVik.Database.DbExecute
@@ -153,10 +153,10 @@ Public Class Faculty
             strSQL += " where facultyid = :facultyid"
 
             lstP = New BelsaVik.Database.SQLParam() {
-                New BelsaVik.Database.SQLParam(":facultyinitialthai", Replace(InitialTH, "'", "''"), Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100),
-                New BelsaVik.Database.SQLParam(":facultyinitialeng", Replace(InitialEN, "'", "''"), Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100),
-                New BelsaVik.Database.SQLParam(":facultynamethai", Replace(NameTH, "'", "''"), Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100),
-                New BelsaVik.Database.SQLParam(":facultynameeng", Replace(NameEN, "'", "''"), Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100),
+                New BelsaVik.Database.SQLParam(":facultyinitialthai", InitialTH, Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100),
+                New BelsaVik.Database.SQLParam(":facultyinitialeng", InitialEN, Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100),
+                New BelsaVik.Database.SQLParam(":facultynamethai", NameTH, Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100),
+                New BelsaVik.Database.SQLParam(":facultynameeng", NameEN, Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100),
                 New BelsaVik.Database.SQLParam(":facultystatus", Statusid.ToString, Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100),
                 New BelsaVik.Database.SQLParam(":facultyid", facultyid.ToString, Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100)
             }

@@ -165,6 +165,19 @@ Partial Public Class PolicyJobTests
     End Sub
 
     <Fact>
+    Public Sub M05_AFacultyNameIsSavedWithItsApostropheAsTyped()
+        Dim name As String = "Queen's " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim faculty As New PolicyManagement.FrmFaculty("", 1)
+        faculty.Show()
+        Session.Find(Of TextBox)(faculty, "txtFacultyTH").Text = name
+        Session.Find(Of ComboBox)(faculty, "cboFacultyStatus").SelectedIndex = 1
+        Session.Find(Of Button)(faculty, "btnFacultySave").PerformClick()
+        Assert.Equal(DialogResult.OK, faculty.DialogResult)
+        Assert.Equal("1", Scalar("select count(*) from lib_ptfaculty where facultynamethai=:n", New SQLParam(":n", name)))
+        faculty.Close()
+    End Sub
+
+    <Fact>
     Public Sub M07_ALoanRuleIsMergedForTheTickedBranchTypeAndClass()
         Dim rule As New PolicyManagement.FrmPOCirAddCirpolicy(PolicyManagement.OpenMode.New_Record)
         rule.Show()
