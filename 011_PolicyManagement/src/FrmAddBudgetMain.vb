@@ -112,19 +112,17 @@ Public Class FrmAddBudgetMain
                     strSQL += ",0"
                     strSQL += ",1"
                     strSQL += ")"
+                    strSQL += " RETURNING UNITID INTO :pUnitIDOut"
                     CMD.CommandText = strSQL
                     CMD.Parameters.Clear()
                     CMD.Parameters.Add("pNameThai", txtNameTH.Text)
                     CMD.Parameters.Add("pNameEng", txtNameENG.Text)
                     CMD.Parameters.Add("pUnitCode", txtCode.Text)
+                    Dim pUnitIDOut As Oracle.ManagedDataAccess.Client.OracleParameter = CMD.Parameters.Add("pUnitIDOut", Oracle.ManagedDataAccess.Client.OracleDbType.Int32, ParameterDirection.Output)
                     CMD.ExecuteNonQuery()
+                    ' The new unit's id is returned by the insert itself.
+                    Dim unitidMAX As Integer = CInt(pUnitIDOut.Value.ToString)
                     CMD.Parameters.Clear()
-
-                    ' The new unit's id is taken as the highest UNITID. It is read on the same
-                    ' command and transaction, so the uncommitted insert above is visible to it.
-                    strSQL = "SELECT MAX(UNITID) FROM LIB_ACQUNIT"
-                    CMD.CommandText = strSQL
-                    Dim unitidMAX As Integer = CMD.ExecuteScalar
 
                     ' The approver's member id is written to USERID and the officer id to
                     ' OFFICERID. STATUS, LENDFLAG, TRANSFERFLAG and PARENTUP are the fixed values
@@ -144,6 +142,7 @@ Public Class FrmAddBudgetMain
                     strSQL += ",:pOfficerID"
                     strSQL += ",:pRootParent"
                     strSQL += ")"
+                    strSQL += " RETURNING UPID INTO :pUpIDOut"
                     CMD.CommandText = strSQL
                     CMD.Parameters.Add("pBudgetID", _BudgetID)
                     CMD.Parameters.Add("pUnitID", unitidMAX)
@@ -157,7 +156,9 @@ Public Class FrmAddBudgetMain
                     ' If no location is selected, SelectedValue is Nothing and this line throws,
                     ' so the transaction is rolled back.
                     CMD.Parameters.Add("pRootParent", cmbLocation.SelectedValue.ToString)
+                    Dim pUpIDOut As Oracle.ManagedDataAccess.Client.OracleParameter = CMD.Parameters.Add("pUpIDOut", Oracle.ManagedDataAccess.Client.OracleDbType.Int32, ParameterDirection.Output)
                     CMD.ExecuteNonQuery()
+                    Dim upidNew As Integer = CInt(pUpIDOut.Value.ToString)
                     CMD.Parameters.Clear()
 
                     ' This adds the new unit's totals onto the parent budget row. Because it runs
@@ -176,10 +177,8 @@ Public Class FrmAddBudgetMain
 
                     ' The new policy id is read the same way as the unit id. It is stored in UPID
                     ' so the caller can read it after the dialog returns OK.
-                    strSQL = "SELECT MAX(UPID) FROM LIB_ACQUNITPOLICY"
                     Dim upidMAX As String = ""
-                    CMD.CommandText = strSQL
-                    upidMAX = CInt(CMD.ExecuteScalar)
+                    upidMAX = upidNew
                     UPID = upidMAX
 
                     Dim intIsMaster As String = "0"
