@@ -103,7 +103,7 @@ Public Class FrmAddDDLocation
             Dim dt As DataTable = db.GetRows(strSQL, SQLParam)
             If db.GetError <> "" Then
                 MessageBox.Show(db.GetError)
-                Exit Function
+                Return True
             End If
 
             If dt.Rows.Count > 0 Then
@@ -132,6 +132,7 @@ Public Class FrmAddDDLocation
 
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", FormID, 2, "1") + vbNewLine + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            result = True
         End Try
 
         Return result
@@ -152,10 +153,11 @@ Public Class FrmAddDDLocation
             Dim SQLParam() As BelsaVik.Database.SQLParam = Nothing
             Select Case _mode
                 Case PolicyManagement.OpenMode.New_Record
-                    strSQL = "insert into lib_ddlocation (ddlocationname)"
-                    strSQL += " values (:ddlocationname)"
+                    strSQL = "insert into lib_ddlocation (ddlocationname, ddlocationstatus)"
+                    strSQL += " values (:ddlocationname, :ddlocationstatus)"
                     SQLParam = _
-                        {New BelsaVik.Database.SQLParam(":ddlocationname", txtName.Text.Trim, OracleDbType.Varchar2, 100)}
+                        {New BelsaVik.Database.SQLParam(":ddlocationname", txtName.Text.Trim, OracleDbType.Varchar2, 100), _
+                        New BelsaVik.Database.SQLParam(":ddlocationstatus", status.ToString, OracleDbType.Varchar2, 100)}
 
                 Case PolicyManagement.OpenMode.Edit_Record
                     strSQL = "update lib_ddlocation set ddlocationname = :ddlocationname,"
