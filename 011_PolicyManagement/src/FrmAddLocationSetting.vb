@@ -15,7 +15,7 @@ Public Class FrmAddLocationSetting
     ''' BefLoc holds the accepted branches as loaded and AftLoc the ones ticked at save time. DelLoc
     ''' and IstLoc are the differences between the two.
     ''' </summary>
-    Private BefLoc As List(Of String)
+    Private BefLoc As New List(Of String)
     Private AftLoc As List(Of String)
     Private DelLoc As List(Of String)
     Private IstLoc As List(Of String)
@@ -98,7 +98,7 @@ Public Class FrmAddLocationSetting
     End Sub
 
     Public Function UpdatePolicy() As Boolean
-        Dim results As Boolean = True
+        Dim results As Boolean = False
         AftLoc = New List(Of String)
 
         AftLoc = checkSelectedLoc(dgvLocation)
