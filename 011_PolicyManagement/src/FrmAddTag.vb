@@ -63,10 +63,20 @@ Public Class FrmAddTag
         ' _addtag holds tag(3), ind1, ind2, then data. For example, "24510Title" gives 245, 1, 0
         ' and Title. The tag is set first so its TextChanged loads the indicator lists.
         tbxTag.Text = Mid(_addtag, 1, 3)
-        cboInd1.Text = Mid(_addtag, 4, 1)
-        cboInd2.Text = Mid(_addtag, 5, 1)
+        SelectIndicator(cboInd1, Mid(_addtag, 4, 1))
+        SelectIndicator(cboInd2, Mid(_addtag, 5, 1))
         tbxData.Text = Mid(_addtag, 6)
         tbxTag.Select()
+    End Sub
+
+    Private Sub SelectIndicator(ByVal cbo As Windows.Forms.ComboBox, ByVal code As String)
+        ' Items start with their code, so the item whose first character is the code is chosen.
+        For Each item As Object In cbo.Items
+            If (item.ToString & " ").Substring(0, 1) = (code & " ").Substring(0, 1) Then
+                cbo.SelectedItem = item
+                Exit Sub
+            End If
+        Next
     End Sub
 
     Private Sub tbxTag_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbxTag.TextChanged
