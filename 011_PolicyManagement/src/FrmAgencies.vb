@@ -68,7 +68,7 @@ Public Class FrmAgencies
             txtAgenInitEng.Text = AG.InitialEN
             txtAgenTH.Text = AG.NameTH
             txtAgenEng.Text = AG.NameEN
-            lsvAgencies.Sorting = SortOrder.Ascending
+            lsvAgencies.Sorting = SortOrder.None
         Catch ex As Exception
             System.Windows.Forms.MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", FrmAgencies.Formid, 18, "0") & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
@@ -197,6 +197,7 @@ Public Class FrmAgencies
         End Select
 
         frm.Close()
+        frm.Dispose()
     End Sub
 
 End Class
