@@ -88,7 +88,7 @@ Public Class FrmBibIndicator
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 2, "1") & vbNewLine & getMessage("กรุณากรอกข้อมูลทุกช่องที่มีเครื่องหมาย *"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return False
         End If
-        If Not Regex.IsMatch(indicatorcode, "[0-9\#]") Then
+        If Not Regex.IsMatch(indicatorcode, "^[0-9\#]+$") Then
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 2, "2") & vbNewLine & getMessage("ตัวบ่งชี้เป็นตัวเลข หรือ # เท่านั้น"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return False
         End If
