@@ -68,7 +68,7 @@ Public Class FrmBibTag
         End If
 
         '2.check format
-        If (Not System.Text.RegularExpressions.Regex.IsMatch(tag, "[0-9]{3}")) Then
+        If (Not System.Text.RegularExpressions.Regex.IsMatch(tag, "^[0-9]{3}$")) Then
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 2, "2") & vbCrLf & getMessage("เขตข้อมูลรูปแบบไม่ถูกต้อง"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return False
         End If
