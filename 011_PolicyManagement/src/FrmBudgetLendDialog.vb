@@ -31,6 +31,7 @@ Public Class FrmBudgetLendDialog
     Dim _FromYear As String = ""
     Dim _FromBudgetID As String
     Dim strSQL As String = ""
+    Dim _BorrowID As String = ""
     Dim _ToBudgetID As String = ""
     Dim _ToLendFlag As Integer = 0
     Dim _ToTransferFlag As Integer = 0
@@ -56,6 +57,7 @@ Public Class FrmBudgetLendDialog
         _FromNameTH = nameth
         _FromNameENG = nameeng
         _FromCode = code
+        _FromYear = year
         txtToBalanceTemp.Text = _FromBalanceTemp
         txtFromNameENG.Text = _FromNameENG
         txtFromNameTH.Text = _FromNameTH & " " & _FromYear
@@ -130,6 +132,7 @@ Public Class FrmBudgetLendDialog
     End Sub
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         Dim strRet As String = ""
+        Dim blnSaved As Boolean = False
         If txtPath.TextLength = 0 Then
             MessageBox.Show(getMessage("กรุณาอัพโหลดเอกสารการอนุมัติการให้ยืมงบประมาณ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
@@ -177,12 +180,11 @@ Public Class FrmBudgetLendDialog
                                             If (_ToTransferFlag = 1 And _ToStatusFlag = 1) Then
 
                                                 If BorrowingBudgetTransaction() Then
-                                                    Dim db As New Database.DbExecute
+                                                    blnSaved = True
 
                                                     If MessageBox.Show(getMessage("ยืมงบประมาณเรียบร้อยแล้ว vbCrLf ต้องการพิมพ์เอกสารการยืมงบประมาณหรือไม่"), "", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
                                                         Dim socid As String = ""
-                                                        strSQL = "select max(BORID) from lib_acqborrowing"
-                                                        socid = db.GetResult(strSQL)
+                                                        socid = _BorrowID
 
                                                         Dim dt As New DataTable
                                                         If LocalSettings.Default.SysCulture.ToString = "en" Then
@@ -215,7 +217,7 @@ Public Class FrmBudgetLendDialog
                         Exit Sub
                     End If
                     'dialog return ok
-                    Me.DialogResult = Windows.Forms.DialogResult.OK
+                    If blnSaved Then Me.DialogResult = Windows.Forms.DialogResult.OK
                 End If
             End If
         End If
@@ -240,6 +242,7 @@ Public Class FrmBudgetLendDialog
         Dim borrowid As String
 
         borrowid = newPO
+        _BorrowID = borrowid
         Dim borrowstatus As Integer = 2
         Dim payflag As Integer
 
@@ -270,8 +273,15 @@ Public Class FrmBudgetLendDialog
                 fi = New System.IO.FileInfo(filetoupload)
                 Dim request As System.Net.WebClient
                 request = New System.Net.WebClient
-                request.Credentials = New System.Net.NetworkCredential(dt3.Rows(0).Item("picusername").ToString, dt3.Rows(0).Item("picpassword").ToString)
-                request.UploadFile(dt3.Rows(0).Item("Full").ToString & "/approve/borrowing/" & borrowid & fi.Extension, filetoupload)
+                Try
+                    request.Credentials = New System.Net.NetworkCredential(dt3.Rows(0).Item("picusername").ToString, dt3.Rows(0).Item("picpassword").ToString)
+                    request.UploadFile(dt3.Rows(0).Item("Full").ToString & "/approve/borrowing/" & borrowid & fi.Extension, filetoupload)
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    Return False
+                Finally
+                    request.Dispose()
+                End Try
             End If
         End If
 
@@ -426,7 +436,11 @@ Public Class FrmBudgetLendDialog
             End If
 
         Catch ex As Exception
-
+            _ToBudgetID = ""
+            txtToNameTH.Text = ""
+            txtToNameENG.Text = ""
+            txtToCODE.Text = ""
+            txtToBalanceTemp.Text = ""
         End Try
     End Sub
 
