@@ -22,6 +22,7 @@ Public Class FrmBudgetList
                 tbBudget.Controls.Add(objList)
                 objList.Dock = DockStyle.Fill
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
             End Try
         Else
             tabBudget.SelectedIndex = 3
@@ -34,6 +35,7 @@ Public Class FrmBudgetList
                 tbBudget.Controls.Add(objList)
                 objList.Dock = DockStyle.Fill
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
             End Try
         End If
     End Sub
@@ -44,10 +46,12 @@ Public Class FrmBudgetList
     Private Sub tabBudget_SelectedIndexChanged(sender As Object, e As EventArgs) Handles tabBudget.SelectedIndexChanged
         ' These indexes follow the designer's page order: 0 settings, 1 sources, 2 location
         ' responses, 3 budget list.
-        Select Case tabBudget.SelectedIndex
+        Dim index As Integer = tabBudget.SelectedIndex
+        If index >= 2 AndAlso Not tabBudget.TabPages.Contains(tbLocResp) Then index += 1
+        Select Case index
             Case 0
-                ' Any exception is swallowed; if the new control fails to build, the page stays
-                ' empty and no message is shown.
+                ' If the new control fails to build, the page stays empty and the error message
+                ' is shown.
                 Try
                     If objSetting IsNot Nothing Then
                         tbSetting.Controls.Clear()
@@ -57,6 +61,7 @@ Public Class FrmBudgetList
                     tbSetting.Controls.Add(objSetting)
                     objSetting.Dock = DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
             Case 1
                 Try
@@ -68,6 +73,7 @@ Public Class FrmBudgetList
                     tbBudgetSource.Controls.Add(objSource)
                     objSource.Dock = DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
             Case 2
                 Try
@@ -79,6 +85,7 @@ Public Class FrmBudgetList
                     tbLocResp.Controls.Add(objResponse)
                     objResponse.Dock = DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
             Case 3
                 Try
@@ -90,6 +97,7 @@ Public Class FrmBudgetList
                     tbBudget.Controls.Add(objList)
                     objList.Dock = DockStyle.Fill
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message)
                 End Try
         End Select
     End Sub
