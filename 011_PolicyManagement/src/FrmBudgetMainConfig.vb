@@ -18,6 +18,7 @@ Public Class FrmBudgetMainConfig
     Private _mode As OpenMode
     Private _budgetid As String = ""
     Private _budgetStatus As String = ""
+    Private _saved As Boolean = False
     ''' <summary>
     ''' New_Record proposes the next year and default dates. Any other mode loads the given budgetid
     ''' and locks the year field.
@@ -92,9 +93,10 @@ Public Class FrmBudgetMainConfig
                                      "uc.parentup=0 and uc.status<>2 order by uc.unitid"
             End If
             Dim dtm As DataTable = db.GetRows(strSQL, New BelsaVik.Database.SQLParam(":budgetid", budgetid, OracleDbType.Varchar2, 100))
-            ' With no top-level units the method returns before clearing the grid, so existing
-            ' rows and lblTotal stay as they were.
+            ' With no top-level units the grid is cleared and lblTotal reset before returning.
             If dtm Is Nothing OrElse dtm.Rows.Count = 0 Then
+                dgvMainBudget.Rows.Clear()
+                lblTotal.Text = CDbl(0).ToString("#,##0.00")
                 Exit Sub
             End If
             Dim total As Double = 0
@@ -148,10 +150,11 @@ Public Class FrmBudgetMainConfig
                 budgetSource = f.myBudgetSource
                 save_budget = f.myBudget
                 dgvMainBudget.Rows.Add("", save_budget.UNITNAMETHAI, CDbl(save_budget.AMOUNT).ToString("#,##0.00"), f.UPID)
-                ' In new-record mode the total covers only the unit just added, not rows already
-                ' in the grid.
-                total += save_budget.AMOUNT
             End If
+            For Each r As DataGridViewRow In dgvMainBudget.Rows
+                ' Turns "1,234.50" into "1234.50" before it is added to the Double total.
+                total += Replace(r.Cells("ColAmount").Value.ToString, ",", "")
+            Next
             lblTotal.Text = total.ToString("#,##0.00")
         Else
             Dim f As New FrmAddBudgetMain(txtYear.Text, _budgetid)
@@ -189,7 +192,7 @@ Public Class FrmBudgetMainConfig
             comm.Transaction = t
 
             Try
-                If _mode = OpenMode.New_Record Then
+                If _mode = OpenMode.New_Record AndAlso Not _saved Then
                     strSQL = "select max(budgetid) from lib_acqbudget"
                     comm.CommandText = strSQL
                     ' A null max means no budgets exist yet, so numbering starts at 1. Otherwise
@@ -239,6 +242,8 @@ Public Class FrmBudgetMainConfig
                     ' CloseConn is also called in Finally, so it runs twice on success.
                     t.Commit()
                     db.CloseConn(Nothing)
+                    _budgetid = CStr(Budget_id)
+                    _saved = True
                     grbBudget.Enabled = True
                 Else
                     strSQL = "update lib_acqbudget set"
@@ -302,9 +307,9 @@ Public Class FrmBudgetMainConfig
                 ' status the delete goes straight to Del_Budget.
                 If _budgetStatus = "0" Then
                     Dim db As New BelsaVik.Database.DbExecute
-                    strSQL = "Select parentunit From lib_acqunit where unitid= :unitid"
+                    strSQL = "Select parentunit From lib_acqunit where unitid=(select unitid from lib_acqunitpolicy where upid= :upid)"
                     Dim param() As BelsaVik.Database.SQLParam = New BelsaVik.Database.SQLParam() _
-                        {New BelsaVik.Database.SQLParam(":unitid", dgvMainBudget.CurrentRow.Cells(ColUPID.Name).Value.ToString, OracleDbType.Varchar2, 100)}
+                        {New BelsaVik.Database.SQLParam(":upid", dgvMainBudget.CurrentRow.Cells(ColUPID.Name).Value.ToString, OracleDbType.Varchar2, 100)}
                     Dim parentunit As String = db.GetResult(strSQL, param)
                     '---1.ถ้าเป็น MainUnit ต้องเอางบไปคืน---
                     '---2. ถ้าเป็น ParentUnit ต้อง check amount ถ้าเท่ากับ 0 จึงจะให้ยกเลิก
@@ -332,6 +337,8 @@ Public Class FrmBudgetMainConfig
     ''' because nothing in that case throws.
     ''' </summary>
     Private Function Del_Budget(ByVal _upid As String) As Boolean
+        Dim db As BelsaVik.Database.DbExecute = Nothing
+        Dim t As OracleTransaction = Nothing
         Try
             Dim currentdate As String = BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True)
             Dim servertime As String = objPolicy.GetServerTime()
@@ -339,14 +346,14 @@ Public Class FrmBudgetMainConfig
             Dim dtt As New DataTable
             Dim dr As DataRow
             Dim dta As New DataTable
-            Dim budgetid_int As Integer = CDbl(_budgetid) - 1
+            Dim budgetid_int As Integer = Val(_budgetid) - 1
             Dim totalAmount As Double = 0
             Dim ad As OracleDataAdapter
 
-            Dim db As New BelsaVik.Database.DbExecute
+            db = New BelsaVik.Database.DbExecute
             If db.OpenConn(Nothing) Then
                 Dim comm As OracleCommand = db.Conn.CreateCommand
-                Dim t As OracleTransaction = db.Conn.BeginTransaction
+                t = db.Conn.BeginTransaction
                 comm.Transaction = t
                 Dim dataread As OracleDataReader
                 Dim parent_upid As String = ""
@@ -418,7 +425,7 @@ Public Class FrmBudgetMainConfig
                             comm.ExecuteNonQuery()
                             'Transaction
                             'หาเลขที่รายการของห้องสมุด
-                            strSQL = objPolicy.INSERT_TRANSACTION("", dr("upid").ToString, dr("unitid").ToString, _budgetid, totalAmount + totalAmount_Seq, "25", "", "", "", comm)
+                            strSQL = objPolicy.INSERT_TRANSACTION("", dr("upid").ToString, dr("unitid").ToString, _budgetid, CDbl(dr("amount").ToString), "25", "", "", "", comm)
                             comm.CommandText = strSQL
                             comm.ExecuteNonQuery()
                         Next
@@ -434,8 +441,8 @@ Public Class FrmBudgetMainConfig
                     ad = New OracleDataAdapter(strSQL, db.Conn)
                     ad.Fill(dt)
                     ' When the amount is zero and there are no children, the unit itself is marked
-                    ' deleted. When it has children, only the children are marked, and the unit's
-                    ' own row is not updated in this branch.
+                    ' deleted. When it has children, the children are marked and then the unit's
+                    ' own row.
                     If dt.Rows.Count = 0 Or dt Is Nothing Then
                         'update lib_acqunitpolicy
                         strSQL = "update lib_acqunitpolicy set"
@@ -455,6 +462,12 @@ Public Class FrmBudgetMainConfig
                             comm.CommandText = strSQL
                             comm.ExecuteNonQuery()
                         Next
+                        'update lib_acqunitpolicy
+                        strSQL = "update lib_acqunitpolicy set"
+                        strSQL &= " status=2"
+                        strSQL &= (" where upid = " & _upid)
+                        comm.CommandText = strSQL
+                        comm.ExecuteNonQuery()
                     End If
 
                 End If
@@ -462,6 +475,11 @@ Public Class FrmBudgetMainConfig
                 db.CloseConn(Nothing)
             End If
         Catch ex As Exception
+            Try
+                If t IsNot Nothing Then t.Rollback()
+            Catch
+            End Try
+            If db IsNot Nothing Then db.CloseConn(Nothing)
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", FormID, 4, 1) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return False
         End Try
@@ -503,6 +521,7 @@ Public Class FrmBudgetMainConfig
 
         ' The previous year's budget is taken to be the one whose id is one less than this
         ' budget's id.
+        If _budgetid = "" Then Exit Sub
         Dim budgetid_int As Integer = CInt(_budgetid) - 1
         Dim Y As String = ""
         Dim Y_Status As String = ""
@@ -513,6 +532,7 @@ Public Class FrmBudgetMainConfig
         Dim param() As BelsaVik.Database.SQLParam = New BelsaVik.Database.SQLParam() _
             {New BelsaVik.Database.SQLParam(":budgetid", CStr(budgetid_int), OracleDbType.Varchar2, 100)}
         dt = db.GetRows(strSQL, param)
+        If dt Is Nothing OrElse dt.Rows.Count = 0 Then Exit Sub
         Y = dt.Rows(0)("year").ToString
         Y_Status = dt.Rows(0)("status").ToString
 
