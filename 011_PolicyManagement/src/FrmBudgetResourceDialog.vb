@@ -41,7 +41,6 @@ Public Class FrmBudgetResourceDialog
             Me.Text = getMessage("แก้ไขแหล่งที่มาของงบประมาณ")
             txtResourceName.Text = name
             txtAmount.Text = amount
-            cmbBudgetSource.SelectedValue = bgid
         ElseIf _Mode = "save" Then
             Me.Text = getMessage("เพิ่มแหล่งที่มาของงบประมาณ")
             _budgetname = name
@@ -52,6 +51,10 @@ Public Class FrmBudgetResourceDialog
             txtAmount.Text = ""
         End If
         Load_BudgetSource()
+        If _Mode = "edit" Then
+            If bgid <> "" Then cmbBudgetSource.SelectedValue = CDec(bgid)
+            txtResourceName.Text = name
+        End If
         sBalanceTemp = balancetemp
     End Sub
     ''' <summary>
@@ -124,19 +127,20 @@ Public Class FrmBudgetResourceDialog
                         If MessageBox.Show("ยืนยันการเพิ่มข้อมูลแหล่งงบประมาณสำหรับ " & vbCrLf & "งบประมาณ : " & _budgetname & vbCrLf & "จำนวนเงิน : " + txtAmount.Text + " บาท หรือไม่", "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                             If AddBudgetSource(_BudgetID, _upid) Then
                                 MessageBox.Show("บันทึกข้อมูลเรียบร้อย", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                                Me.DialogResult = Windows.Forms.DialogResult.OK
                             End If
                         End If
+                    Else
+                        ' In "add" and "edit" the result is returned once validation passes.
+                        Me.DialogResult = Windows.Forms.DialogResult.OK
                     End If
-                    ' Reached in every mode once validation passes, including when the
-                    ' confirmation is answered No or AddBudgetSource returns False.
-                    Me.DialogResult = Windows.Forms.DialogResult.OK
                 End If
             End If
         End If
     End Sub
     ''' <summary>
-    ''' Adds the entered amount to the fund row and to the unit's policy row. New totals come from
-    ''' values read before BeginTransaction. Example: fund amount 10,000 and balance 4,000 plus an
+    ''' Adds the entered amount to the fund row and to the unit's policy row. New totals are computed
+    ''' by the database from the current row values. Example: fund amount 10,000 and balance 4,000 plus an
     ''' entry of 1,500 are written as 11,500 and 5,500. Returns True only after Commit.
     ''' </summary>
     Private Function AddBudgetSource(ByVal budgetid As String, ByVal upid As String) As Boolean
@@ -171,13 +175,13 @@ Public Class FrmBudgetResourceDialog
             Try
                 '***เพิ่มงบประมาณเข้ากองทุน
                 strSQL = "update lib_acqbudget set"
-                strSQL += " amount=:amount"
-                strSQL += " ,balance=:balance"
+                strSQL += " amount=amount+:amount"
+                strSQL += " ,balance=balance+:balance"
                 strSQL += " ,lastupdate=:lastupdate"
                 strSQL += " where budgetid=:budgetid"
                 cmd.CommandText = strSQL
-                cmd.Parameters.Add("amount", amountFund + CDbl(txtAmount.Text))
-                cmd.Parameters.Add("balance", balanceFund + CDbl(txtAmount.Text))
+                cmd.Parameters.Add("amount", CDbl(txtAmount.Text))
+                cmd.Parameters.Add("balance", CDbl(txtAmount.Text))
                 cmd.Parameters.Add("lastupdate", curdate)
                 cmd.Parameters.Add("budgetid", budgetid)
                 cmd.ExecuteNonQuery()
@@ -187,15 +191,15 @@ Public Class FrmBudgetResourceDialog
 
                 '**อัพเดตยอดงบประมาณของหน่วยงาน
                 strSQL = "update lib_acqunitpolicy set"
-                strSQL += " amount=:amount"
-                strSQL += " ,balance=:balance"
-                strSQL += " ,balancetemp=:balancetemp"
+                strSQL += " amount=amount+:amount"
+                strSQL += " ,balance=balance+:balance"
+                strSQL += " ,balancetemp=balancetemp+:balancetemp"
                 strSQL += " where upid=:upid and budgetid=:budgetid"
                 cmd.CommandText = strSQL
-                cmd.Parameters.Add("amount", amount + CDbl(txtAmount.Text))
-                cmd.Parameters.Add("balance", balance + CDbl(txtAmount.Text))
+                cmd.Parameters.Add("amount", CDbl(txtAmount.Text))
+                cmd.Parameters.Add("balance", CDbl(txtAmount.Text))
                 ' amount, balance and balancetemp of the unit all rise by the same entered amount.
-                cmd.Parameters.Add("balancetemp", balancetemp + CDbl(txtAmount.Text))
+                cmd.Parameters.Add("balancetemp", CDbl(txtAmount.Text))
                 cmd.Parameters.Add("upid", upid)
                 cmd.Parameters.Add("budgetid", budgetid)
                 cmd.ExecuteNonQuery()
