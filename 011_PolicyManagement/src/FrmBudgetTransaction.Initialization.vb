@@ -134,7 +134,7 @@ Partial Public Class FrmBudgetTransaction
     ''' </summary>
     Private Sub LoadYear(ByVal year As String, ByVal first As Boolean, ByVal last As Boolean)
 
-        ' Any exception is swallowed. The buttons and tree then keep whatever state was set before
+        ' Any exception is shown in a message. The buttons and tree then keep whatever state was set before
         ' the failure.
         Try
 
@@ -190,6 +190,7 @@ Partial Public Class FrmBudgetTransaction
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
