@@ -216,6 +216,7 @@ Partial Public Class FrmBudgetTransaction
                             finalstatus = 5
                         End If
                     Else
+                        amount1 = CDbl(datap.Rows(0)("amount").ToString)
                         If amount1 = 0 Then
                             finalstatus = 4
                         Else
@@ -362,8 +363,8 @@ Partial Public Class FrmBudgetTransaction
         Dim data As New DataTable
         Dim execute As New DbExecute
         Try
-            strSQL = "select br.borid , br.borrower,br.lender,(select unitnamethai from lib_acqunit where unitid=br.borrower) as uborrower"
-            strSQL &= " ,(select unitnamethai from lib_acqunit where unitid=br.lender) as ulender"
+            strSQL = "select br.borid , br.borrower,br.lender,(select u.unitnamethai from lib_acqunit u,lib_acqunitpolicy uc where u.unitid=uc.unitid and uc.upid=br.borrower) as uborrower"
+            strSQL &= " ,(select u.unitnamethai from lib_acqunit u,lib_acqunitpolicy uc where u.unitid=uc.unitid and uc.upid=br.lender) as ulender"
             strSQL &= ",br.boramount,br.borcode,br.bortype,br.bordate,br.bortime,br.officerid,br.borstatus,br.payflag"
             strSQL &= " from lib_acqborrowing br"
             ' borstatus 0 marks a request still waiting for approval, the only kind this grid
