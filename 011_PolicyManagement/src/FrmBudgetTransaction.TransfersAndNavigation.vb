@@ -207,7 +207,7 @@ Partial Public Class FrmBudgetTransaction
                     Cursor = Cursors.Default
             End Select
         Catch ex As Exception
-
+            Cursor = Cursors.Default
         End Try
     End Sub
 
@@ -367,7 +367,7 @@ Partial Public Class FrmBudgetTransaction
             ' Balances are re-formatted with two decimals before being passed. Empty or
             ' non-numeric text in txtBalance or txtBalanceTemp makes CDbl throw, the outer Catch
             ' swallows it, and no dialog appears.
-            Dim trnsf As New FrmBudgetTransferDialog(_unitid, myBudgetID, _
+            Using trnsf As New FrmBudgetTransferDialog(_unitid, myBudgetID, _
                                               CDbl(txtBalance.Text).ToString("#,##0.00"), _
                                               CDbl(txtBalanceTemp.Text).ToString("#,##0.00"), _
                                               objClass.ReTextToInsert(txtNameTH.Text), _
@@ -381,6 +381,7 @@ Partial Public Class FrmBudgetTransaction
                 Call Load_Transfer(False, "")
 
             End If
+            End Using
         Catch ex As Exception
 
         End Try
@@ -452,7 +453,7 @@ Partial Public Class FrmBudgetTransaction
             End If
 
 
-            Dim trnsf As New FrmBudgetLendDialog(_unitid, myBudgetID, _
+            Using trnsf As New FrmBudgetLendDialog(_unitid, myBudgetID, _
                                               CDbl(txtBalance.Text).ToString("#,##0.00"), _
                                               CDbl(txtBalanceTemp.Text).ToString("#,##0.00"), _
                                               objClass.ReTextToInsert(txtNameTH.Text), _
@@ -466,6 +467,7 @@ Partial Public Class FrmBudgetTransaction
                 Load_Lend(False, "")
 
             End If
+            End Using
         Catch ex As Exception
 
         End Try
@@ -497,8 +499,8 @@ Partial Public Class FrmBudgetTransaction
     Private Sub dgvAPV_SelectionChanged(sender As Object, e As EventArgs) Handles dgvAPV.SelectionChanged
         ' Mono raises SelectionChanged while it rebinds the grid, before there is a current row.
         If dgvAPV.CurrentRow Is Nothing Then Exit Sub
-        _BorrowerUnit = dgvAPV.CurrentRow.Cells("Colborrower").Value.ToString
-        _lenderUnit = dgvAPV.CurrentRow.Cells("Collender").Value.ToString
+        _BorrowerUnit = Convert.ToString(dgvAPV.CurrentRow.Cells("Colborrower").Value)
+        _lenderUnit = Convert.ToString(dgvAPV.CurrentRow.Cells("Collender").Value)
 
 
     End Sub
