@@ -68,6 +68,9 @@ Partial Public Class FrmBudgetTransaction
     ''' </summary>
     Private Sub dgvLend_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvLend.SelectionChanged
         Load_LendDetail()
+        If dgvLend.CurrentRow Is Nothing Then
+            Return
+        End If
         _BORID = dgvLend.CurrentRow.Cells("ColDOC2").Value.ToString
         _payAmount = dgvLend.CurrentRow.Cells("collendamount").Value.ToString
         If dgvLend.CurrentRow.Cells("colpayflag").Value.ToString = "0" Then
@@ -232,7 +235,7 @@ Partial Public Class FrmBudgetTransaction
     ''' <summary>
     ''' Synchronous download, so the form waits until it ends. Credentials and the base path come
     ''' from row 0 of loadFtpPath. The file keeps its name borcode and goes to the root of c:\.
-    ''' Every error is swallowed, with no message.
+    ''' Any error shows a download failure message.
     ''' </summary>
     Private Sub dgvAPV_CellClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvAPV.CellClick
         If dgvAPV.Columns(e.ColumnIndex).Name = "Colborcode" Then
@@ -248,7 +251,7 @@ Partial Public Class FrmBudgetTransaction
 
                 MessageBox.Show(getMessage("ดาวน์โหลดเอกสารเรียบร้อย") + vbCrLf + "c:\" & borcode)
             Catch ex As Exception
-
+                MessageBox.Show(getMessage("ไม่สามารถดาวน์โหลดเอกสารได้"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End Try
         End If
     End Sub
@@ -268,7 +271,7 @@ Partial Public Class FrmBudgetTransaction
 
     ''' <summary>
     ''' An empty grid returns before the confirmation. When SysCulture is "en" the "transfer-EN"
-    ''' template is used, otherwise "transfer-TH". Errors are swallowed, and the cursor reset sits
+    ''' template is used, otherwise "transfer-TH". Errors show their message, and the cursor reset sits
     ''' after the Try, so it always runs once Yes is chosen.
     ''' </summary>
     Private Sub tsbPrint_Click(sender As System.Object, e As System.EventArgs) Handles tsbPrint.Click
@@ -289,7 +292,7 @@ Partial Public Class FrmBudgetTransaction
 
                 End If
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End Try
             Cursor = Cursors.Default
         End If
