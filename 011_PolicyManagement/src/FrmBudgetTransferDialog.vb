@@ -37,6 +37,7 @@ Public Class FrmBudgetTransferDialog
     Dim _TOCode As String = ""
     Dim _FromUPID As String = ""
     Dim _ToUPID As String = ""
+    Dim _LastTnfID As String = ""
     Dim fi As System.IO.FileInfo
     Dim picPath As String = ""
     Dim picUsername As String = ""
@@ -51,6 +52,7 @@ Public Class FrmBudgetTransferDialog
         _FromNameENG = nameeng
         _FromCode = code
         _FromUPID = fromUPID
+        _FromYear = year
 
         txtFromBalanceTemp.Text = _FromBalanceTemp
         txtFromNameENG.Text = _FromNameENG
@@ -183,9 +185,7 @@ Public Class FrmBudgetTransferDialog
                         If TranferBudgetTransaction() Then
                             If MessageBox.Show(getMessage("โอนงบประมาณเรียบร้อยแล้ว vbCrLf ต้องการพิมพ์เอกสารการโอนงบประมาณหรือไม่"), "", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
                                 Dim tnfid As String = ""
-                                Dim db As New DbExecute
-                                strSQL = "select max(TNFID) from lib_acqtransfer"
-                                tnfid = db.GetResult(strSQL)
+                                tnfid = _LastTnfID
                                 Dim dtTransfer As New DataTable
                                 If LocalSettings.Default.SysCulture.ToString = "en" Then
                                     dtTransfer = objPolicy.GetDocument("transfer", "transfer-EN", True, tnfid, "", 0)
@@ -209,7 +209,9 @@ Public Class FrmBudgetTransferDialog
                 Exit Sub
             End If
 
-            Me.DialogResult = Windows.Forms.DialogResult.OK
+            If _LastTnfID <> "" Then
+                Me.DialogResult = Windows.Forms.DialogResult.OK
+            End If
         End If
 
     End Sub
@@ -268,9 +270,6 @@ Public Class FrmBudgetTransferDialog
         If Not path1.Trim = "" Then
             If System.IO.File.Exists(path1.Trim) Then
                 fi = New FileInfo(path1)
-                Dim client As New Net.WebClient()
-                client.Credentials = New Net.NetworkCredential(dt3.Rows(0)("picusername").ToString, dt3.Rows(0)("picpassword").ToString)
-                client.UploadFile(dt3.Rows(0)("Full").ToString & "/approve/transfer/" & tnfid & fi.Extension, path1)
 
             End If
         End If
@@ -358,7 +357,14 @@ Public Class FrmBudgetTransferDialog
                     cmd.ExecuteNonQuery()
 
 
+                    If Not path1.Trim = "" AndAlso System.IO.File.Exists(path1.Trim) Then
+                        Dim client As New Net.WebClient()
+                        client.Credentials = New Net.NetworkCredential(dt3.Rows(0)("picusername").ToString, dt3.Rows(0)("picpassword").ToString)
+                        client.UploadFile(dt3.Rows(0)("Full").ToString & "/approve/transfer/" & tnfid & fi.Extension, path1)
+                    End If
+
                     tr.Commit()
+                    _LastTnfID = tnfid
 
                     .CloseConn()
                     Return True
