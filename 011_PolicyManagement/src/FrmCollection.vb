@@ -129,6 +129,10 @@ Public Class FrmCollection
                         Case True 'เพิ่มใหม่
                             '------------------------------------------
                             'หาid ใหม่
+                            ' The table lock is held until commit or rollback, so concurrent saves
+                            ' read the highest id one after another.
+                            Cmd.CommandText = "lock table lib_collection in exclusive mode"
+                            Cmd.ExecuteNonQuery()
                             strSQL = "select nvl(max(to_number(collectionid)), 0)+1 maxid from lib_collection"
                             ' The new id is the highest numeric id plus one, or 1 on an empty
                             ' table. For example, ids 7 and 12 give 13. It is read inside the
