@@ -285,9 +285,10 @@ Public NotInheritable Class FrmColor
 
                 ret = True
             Catch ex As Exception
-                ' Any failure in the cascade undoes all of it. The method then returns False
-                ' without showing a message, so the grid row stays.
+                ' Any failure in the cascade undoes all of it. The method then shows the error and
+                ' returns False, so the grid row stays.
                 txn.Rollback()
+                MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 ret = False
             End Try
 
@@ -335,6 +336,7 @@ Public NotInheritable Class FrmColor
                 ret = True
             Catch ex As Exception
                 txn.Rollback()
+                MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 ret = False
             End Try
 
@@ -415,6 +417,7 @@ Public NotInheritable Class FrmColor
 
     'หมวดใหญ่
     Private Sub dgvClasses_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvClasses.CellClick
+        If e.RowIndex < 0 Then Exit Sub
         Dim ci As Integer = e.ColumnIndex
         If ci = dgvClasses.Columns(ColCColor.Name).Index Then
             dlgColor.Color = dgvClasses.Rows(e.RowIndex).Cells(e.ColumnIndex).Style.BackColor
@@ -454,6 +457,10 @@ Public NotInheritable Class FrmColor
                     ' current row moves the selection, which reloads the divisions for the new
                     ' current row.
                     dgvClasses.Rows.RemoveAt(e.RowIndex)
+                    If dgvClasses.CurrentRow Is Nothing Then
+                        dgvDivision.Rows.Clear()
+                        dgvSection.Rows.Clear()
+                    End If
                 End If
             End If
 
@@ -520,6 +527,7 @@ Public NotInheritable Class FrmColor
 #Region "SUB-CALLNO COLOR"
     'หมวดย่อย
     Private Sub dgvDivision_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvDivision.CellClick
+        If e.RowIndex < 0 Then Exit Sub
         Dim ci As Integer = e.ColumnIndex
         ' Same colour, edit and delete handling as the class grid, one level down.
         If ci = dgvDivision.Columns(ColDColor.Name).Index Then
@@ -552,6 +560,7 @@ Public NotInheritable Class FrmColor
             If MessageBox.Show("ท่านต้องการลบเลขหมวดย่อย """ & dgvDivision.Rows(e.RowIndex).Cells(ColDCode.Name).Value.ToString() & """ ใช่หรือไม่", "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                 If delDivision(dgvDivision.Rows(e.RowIndex).Cells(ColDID.Name).Value.ToString()) Then
                     dgvDivision.Rows.RemoveAt(e.RowIndex)
+                    If dgvDivision.CurrentRow Is Nothing Then dgvSection.Rows.Clear()
                 End If
             End If
 
@@ -654,7 +663,8 @@ Public NotInheritable Class FrmColor
                 .Cells(ColSID.Name).Value = fe.getID()
                 .Cells(ColSColor.Name).Style.BackColor = ColorTranslator.FromHtml(fe.getColor())
             End With
-            dgvSection.Sort(ColSCode, System.ComponentModel.ListSortDirection.Ascending)
+            ' Reloading puts the new row where the load query's numeric order places it.
+            getSection(dgvDivision.CurrentRow.Cells(ColDID.Name).Value.ToString())
         End If
     End Sub
 
