@@ -99,6 +99,7 @@ Public Class FrmCreateList
 
     Private Sub tscType_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles tscType.SelectedIndexChanged
         getCrlField(tscType.ComboBox.SelectedValue.ToString)
+        tscStatus_SelectedIndexChanged(Nothing, EventArgs.Empty)
     End Sub
 #End Region
 
