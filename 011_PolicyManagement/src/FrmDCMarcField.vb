@@ -51,14 +51,15 @@ Public Class FrmDCMarcField
         End If
         '====================update mainconvert first========================
         Dim strError As String = ""
-        ' Every mapping of this element is reset to "0" first, so only the row saved below ends up
-        ' marked main. This runs as its own statement. If the save below fails, the element is
-        ' left with no main mapping.
+        ' The mappings of this element that are currently main are noted first and reset to "0"
+        ' only after the row below is saved, so only the saved row ends up marked main. If the
+        ' save below fails, the existing main mapping is kept.
+        Dim oldMain As DataTable = Nothing
         If chkMain.Checked Then
-            'update only MainConvert field
-            strSQL = "update lib_dccrosswalk set mainconvert=:MainConv where dcelid=:EID "
-            db.Execute(strSQL, New Database.SQLParam(":MainConv", "0", OracleDbType.Varchar2, 100), _
-                       New Database.SQLParam(":EID", _elementid, OracleDbType.Varchar2, 100))
+            'find rows whose MainConvert field is set
+            strSQL = "select dccrswkid from lib_dccrosswalk where dcelid=:EID and mainconvert=:MainConv"
+            oldMain = db.GetRows(strSQL, New Database.SQLParam(":EID", _elementid, OracleDbType.Varchar2, 100), _
+                                 New Database.SQLParam(":MainConv", "1", OracleDbType.Varchar2, 100))
             strError = db.GetError
             If strError <> "" Then
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 1, "1") & vbNewLine & strError, _
@@ -109,6 +110,22 @@ Public Class FrmDCMarcField
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 1, "1") & vbNewLine & strError, _
                             "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return False
+        End If
+        If oldMain IsNot Nothing Then
+            For Each row As DataRow In oldMain.Rows
+                If row("dccrswkid").ToString <> _fieldid Then
+                    'update only MainConvert field
+                    strSQL = "update lib_dccrosswalk set mainconvert=:MainConv where dccrswkid=:FID"
+                    db.Execute(strSQL, New Database.SQLParam(":MainConv", "0", OracleDbType.Varchar2, 100), _
+                               New Database.SQLParam(":FID", row("dccrswkid").ToString, OracleDbType.Varchar2, 100))
+                    strError = db.GetError
+                    If strError <> "" Then
+                        MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 1, "1") & vbNewLine & strError, _
+                                        "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        Exit For
+                    End If
+                End If
+            Next
         End If
         Return True
     End Function
