@@ -167,7 +167,7 @@ Public Class FrmDDSDTimes
             End If
 
             'บันทึก DB
-            TransacAddDDSDRule(ddlocationid, dt)
+            If TransacAddDDSDRule(ddlocationid, dt) = False Then Exit Sub
 
             ' If the day the form opened with is now unchecked, its rules are deleted in a second
             ' transaction. That runs after the add has already committed.
