@@ -60,7 +60,7 @@ Public NotInheritable Class FrmEditColor
                 Case CallNoPart.Section
                     ' Section codes join the two boxes with a dash, e.g. "12" and "15" give
                     ' "12-15". An empty second box gives just "12".
-                    Return txtSection1.Text.Trim + If(txtSection2.Text.Trim = "", "", "-" + txtSection2.Text)
+                    Return txtSection1.Text.Trim + If(txtSection2.Text.Trim = "", "", "-" + txtSection2.Text.Trim)
             End Select
             Return ""
         End Get
@@ -115,7 +115,10 @@ Public NotInheritable Class FrmEditColor
                 End If
         End Select
         ' A new top class has no parent codes to show, so no query runs.
-        If sql = "" Then Exit Sub
+        If sql = "" Then
+            dlgColor.Color = lblColor.BackColor
+            Exit Sub
+        End If
         Dim db As New Database.DbExecute
         Dim tb = db.GetRows(sql, _
                             {New Database.SQLParam(":ID", If(_isnew, _pid, _id), OracleClient.OracleDbType.Varchar2, 100)})
@@ -476,9 +479,9 @@ Public NotInheritable Class FrmEditColor
             pa(0) = New Database.SQLParam(":Code", txtSection1.Text.Trim.ToLower, OracleClient.OracleDbType.Varchar2, 100)
             pa(1) = New Database.SQLParam(":PID", _pid, OracleClient.OracleDbType.Varchar2, 100)
 
-            ' For the Letter type with a second part, the combined code "a-b" is what gets checked
-            ' for duplicates.
-            If _type = CallNoType.Letter Then
+            ' For the Letter and LetterNumber types with a second part, the combined code "a-b" is
+            ' what gets checked for duplicates.
+            If _type = CallNoType.Letter OrElse _type = CallNoType.LetterNumber Then
                 If txtSection2.Text.Trim <> "" Then
                     pa(0) = New Database.SQLParam(":Code", txtSection1.Text.Trim.ToLower + "-" + txtSection2.Text.Trim.ToLower, OracleClient.OracleDbType.Varchar2, 100)
                 End If
@@ -531,7 +534,7 @@ Public NotInheritable Class FrmEditColor
             pa(2) = New Database.SQLParam(":ID", _id, OracleClient.OracleDbType.Varchar2, 100)
 
 
-            If _type = CallNoType.Letter Then
+            If _type = CallNoType.Letter OrElse _type = CallNoType.LetterNumber Then
                 If txtSection2.Text.Trim <> "" Then
                     pa(0) = New Database.SQLParam(":Code", txtSection1.Text.Trim + "-" + txtSection2.Text.Trim, OracleClient.OracleDbType.Varchar2, 100)
                 End If
