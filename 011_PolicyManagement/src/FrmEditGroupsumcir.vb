@@ -56,16 +56,16 @@ Public Class FrmEditGroupsumcir
         Else
             Dim sTemp As String
             ' The drag payload is "id,name,rowIndex", for example "12,Books,3".
-            ' dgvSelected_DragDrop splits it on commas and reads parts 0, 1 and 2, so both sides
-            ' must keep this order.
+            ' dgvSelected_DragDrop takes the id before the first comma, the row index after the
+            ' last comma and the name in between, so both sides must keep this order.
             sTemp = dgvItemClass.Rows(e.RowIndex).Cells("ColIID").Value.ToString & "," & dgvItemClass.Rows(e.RowIndex).Cells("ColIName").Value.ToString & "," & e.RowIndex.ToString
             dgvItemClass.DoDragDrop(sTemp, DragDropEffects.Copy Or DragDropEffects.Move)
         End If
     End Sub
 
     Private Sub dgvSelected_DragEnter(sender As Object, e As DragEventArgs) Handles dgvSelected.DragEnter
-        ' Only text payloads are accepted, and DragDrop assumes the text came from
-        ' dgvItemClass_CellMouseDown.
+        ' Only text payloads are accepted, and DragDrop ignores text that does not match a row
+        ' of dgvItemClass.
         If e.Data.GetDataPresent(DataFormats.Text) Then
             e.Effect = DragDropEffects.Copy
         Else
@@ -77,7 +77,13 @@ Public Class FrmEditGroupsumcir
         Dim l As New Label()
 
         Dim sTemp As String = e.Data.GetData(DataFormats.Text).ToString()
-        Dim sTerms() As String = sTemp.Split(","c)
+        Dim iFirst As Integer = sTemp.IndexOf(","c)
+        Dim iLast As Integer = sTemp.LastIndexOf(","c)
+        Dim iRow As Integer
+        If iFirst < 0 OrElse iLast <= iFirst OrElse Not Integer.TryParse(sTemp.Substring(iLast + 1), iRow) Then Exit Sub
+        If iRow < 0 OrElse iRow >= dgvItemClass.Rows.Count Then Exit Sub
+        Dim sTerms() As String = {sTemp.Substring(0, iFirst), sTemp.Substring(iFirst + 1, iLast - iFirst - 1), iRow.ToString}
+        If Convert.ToString(dgvItemClass.Rows(iRow).Cells("ColIID").Value) <> sTerms(0) Then Exit Sub
         dgvSelected.Rows.Add(False, "", sTerms(1), sTerms(0))
         ' This removes the source row by the index captured at mouse down.
         dgvItemClass.Rows.RemoveAt(CInt(sTerms(2)))
