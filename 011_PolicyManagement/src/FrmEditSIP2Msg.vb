@@ -39,10 +39,15 @@ Public Class FrmEditSIP2Msg
 
                 Dim dbExecute As New BelsaVik.Database.DbExecute
                 dbExecute.Execute(strSQL)
+                ' Execute reports a failure through GetError and throws nothing.
+                If dbExecute.GetError <> "" Then
+                    MessageBox.Show(dbExecute.GetError)
+                    Exit Sub
+                End If
+                Me.DialogResult = DialogResult.OK
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
             End Try
-
-            Me.DialogResult = DialogResult.OK
         End If
     End Sub
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
