@@ -168,6 +168,10 @@ Public Class FrmEmailTemplate
         strSQL &= " where s.locationid =:locationtemplate And s.mailid = t.mailtypeid And t.moduleid = 3 "
         Dim db As New DbExecute
         dtcheck = db.GetRows(strSQL, New SQLParam(":locationtemplate", locationid, OracleDbType.Varchar2, 100))
+        If dtcheck Is Nothing Then
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", Formid, 4, "1") & vbNewLine & db.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Return False
+        End If
         Dim templatelist = dtcheck.Rows.Cast(Of DataRow)().Select(Function(dr) dr("mailid").ToString()).Distinct().ToList()
         For Each i As String In mailList
             ' Only a warning: a ticked type with no source template still goes through the insert
