@@ -192,6 +192,9 @@ Public Class FrmExceptInsure
 
                         'Run Command text.
                         DbExecute.Execute(strSQL, Params)
+                        If DbExecute.GetError <> "" Then
+                            Throw New Exception(DbExecute.GetError)
+                        End If
                     Next
                 Next
 
