@@ -23,6 +23,8 @@ Public Class FrmInvCase
     Private casecolor As Color = Color.Red
     Private caseimage As Image = My.Resources.mappoint
 
+    Private caseCursor As Cursor
+
     Private scrPoint1, scrPoint2 As Point
     Private ptbPoint1, ptbPoint2 As Point
     Private pointList As New List(Of Point)
@@ -260,6 +262,7 @@ Public Class FrmInvCase
             ' The case row, its history row and its path rows commit or roll back together.
             Dim trans As OracleTransaction = db.Conn.BeginTransaction
             cmd.Transaction = trans
+            Dim oldCaseid As String = _caseid
 
             Try
 
@@ -363,6 +366,7 @@ Public Class FrmInvCase
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 7, "4") & vbCrLf & errMsg, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
                 trans.Rollback()
+                _caseid = oldCaseid
             Finally
                 db.CloseConn(Nothing)
             End Try
@@ -402,6 +406,9 @@ Public Class FrmInvCase
                                                                          db.Execute(strSQL _
                                                                                      , New Database.SQLParam(":mappath", filename, OracleDbType.Varchar2, 100) _
                                                                                      , New Database.SQLParam(":invbcid", _caseid, OracleDbType.Varchar2, 100))
+                                                                         If db.GetError <> "" Then
+                                                                             MessageBox.Show(db.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                                                                         End If
                                                                      Else
                                                                          MessageBox.Show(getMessage("ไม่สามารถอัพโหลดไฟล์ ""{0}"" ได้", {message}), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                                                                      End If
@@ -453,10 +460,14 @@ Public Class FrmInvCase
                             ' The ticks value makes each request URL different, so a cached copy
                             ' of the image is not used.
                             Dim fileReq As System.Net.WebRequest = System.Net.WebRequest.Create(dr.Item("value").ToString & "?r=" & Now.Ticks.ToString)
-                            Dim fileResp As System.Net.WebResponse = fileReq.GetResponse()
-                            Dim fileStream As System.IO.Stream = fileResp.GetResponseStream()
-                            caseimage = Image.FromStream(fileStream)
-                            fileStream.Close()
+                            Using fileResp As System.Net.WebResponse = fileReq.GetResponse()
+                                Using fileStream As System.IO.Stream = fileResp.GetResponseStream()
+                                    Using img As Image = Image.FromStream(fileStream)
+                                        caseimage = New Bitmap(img)
+                                    End Using
+                                    fileStream.Close()
+                                End Using
+                            End Using
                         Catch ex As Exception
                             MessageBox.Show(getMessage("ไม่สามารถดาวน์โหลด Cursor vbCrLf{0}vbCrLf ได้", {ex.Message}), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                             ' Any failure falls back to the built-in marker image.
@@ -469,8 +480,9 @@ Public Class FrmInvCase
         If casepos = CasePosition.Point Then
             Using pic As New Bitmap(caseimage)
                 ' GetHicon creates a separate icon handle, so the cursor outlives the temporary
-                ' bitmap.
-                ptbMap.Cursor = New Cursor(pic.GetHicon)
+                ' bitmap. Clear Map puts this cursor back instead of making a new handle each time.
+                caseCursor = New Cursor(pic.GetHicon)
+                ptbMap.Cursor = caseCursor
                 pic.Dispose()
             End Using
         End If
@@ -591,10 +603,7 @@ Public Class FrmInvCase
 
             RemoveHandler ptbMap.MouseMoveOverImage, AddressOf ptbMap_MouseMoveOverImage
             If casepos = CasePosition.Point Then
-                Using pic As New Bitmap(caseimage)
-                    ptbMap.Cursor = New Cursor(pic.GetHicon)
-                    pic.Dispose()
-                End Using
+                ptbMap.Cursor = caseCursor
             End If
 
             scrPoint1 = New Point(0, 0)
