@@ -43,7 +43,7 @@ Public Class FrmInvFloor
             Dim strError As String = dbExec.GetError
             If strError <> "" Then
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 1, 1) & vbCrLf & strError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                Me.Close()
+                AddHandler Me.Shown, Sub(s As Object, ev As EventArgs) Me.Close()
             End If
         End If
         txtLocation.Text = locationName
@@ -197,6 +197,11 @@ Public Class FrmInvFloor
                             dbExec.Execute(strSQL, _
                                 New SQLParam(":picturepath", fName, ODP.OracleDbType.Varchar2, 100), _
                                 New SQLParam(":floorid", _floorid, ODP.OracleDbType.Varchar2, 100))
+                            Dim updError As String = dbExec.GetError
+                            If updError <> "" Then
+                                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 5, 6) & vbCrLf & updError, "", _
+                                    MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                            End If
                         Else
                             MessageBox.Show(getMessage("ไม่สามารถอัพโหลดไฟล์ ""{0}"" ได้", message), "", _
                                 MessageBoxButtons.OK, MessageBoxIcon.Warning)
