@@ -109,7 +109,7 @@ Public NotInheritable Class FrmInvItemGrid
         Dim wbs As WebBrowser = DirectCast(sender, WebBrowser)
         If wbs.Document.Body.InnerHtml Is Nothing Then Exit Sub
         If wbs.Document.Images IsNot Nothing AndAlso wbs.Document.Images.Count > 0 Then
-            wbs.Document.Write(ImageOnBrowser.GenWebDocImage(wbs.Document.Images(0), wbs.Size, wbs.Tag.ToString, False))
+            wbs.Document.Write(ImageOnBrowser.GenWebDocImage(wbs.Document.Images(0), wbs.Size, Convert.ToString(wbs.Tag), False))
         Else
             If e.Url.IsFile = False Then wbs.Navigate("file:///" & My.Application.Info.DirectoryPath.Replace(" ", "%20") & "/NoImageBook.png")
         End If
