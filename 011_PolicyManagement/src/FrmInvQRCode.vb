@@ -18,7 +18,7 @@ Public NotInheritable Class FrmInvQRCode
 
         original = genQRCode(url)
         ' At the saved size the unscaled bitmap is shown as is, with no resampling.
-        If My.Settings.QRSize = original.Width Then
+        If original IsNot Nothing AndAlso My.Settings.QRSize = original.Width Then
             ptbQRCode.Image = original
         Else
             ptbQRCode.Image = resizeQRCode(My.Settings.QRSize, My.Settings.QRSize)
@@ -26,7 +26,7 @@ Public NotInheritable Class FrmInvQRCode
         
         ' Setting the value raises ValueChanged, which fills txtHeight and resamples again. The
         ' value must lie within nudWidth's 16 to 200 range or the assignment throws.
-        nudWidth.Value = ptbQRCode.Image.Width
+        If ptbQRCode.Image IsNot Nothing Then nudWidth.Value = ptbQRCode.Image.Width
 
     End Sub
 
@@ -88,6 +88,7 @@ Public NotInheritable Class FrmInvQRCode
             'ไม่ต้อง try..catch
             Dim img As Image = ptbQRCode.Image
             Dim fsSave As FileStream = dlgSave.OpenFile()
+            Try
 
             ' FilterIndex is 1-based and follows the order of dlgSave.Filter.
             Select Case dlgSave.FilterIndex
@@ -101,7 +102,9 @@ Public NotInheritable Class FrmInvQRCode
                     img.Save(fsSave, System.Drawing.Imaging.ImageFormat.Png)
             End Select
 
-            fsSave.Close()
+            Finally
+                fsSave.Close()
+            End Try
         End If
     End Sub
 
@@ -114,7 +117,9 @@ Public NotInheritable Class FrmInvQRCode
 
         ' Each change resamples from the original bitmap, not from the current image, so repeated
         ' changes never compound blur. The code is square, so one value sets both sides.
+        Dim oldImage As Image = ptbQRCode.Image
         ptbQRCode.Image = resizeQRCode(nudWidth.Value, nudWidth.Value)
+        If oldImage IsNot Nothing AndAlso oldImage IsNot original Then oldImage.Dispose()
     End Sub
 
     Private Sub FrmInvQRCode_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
