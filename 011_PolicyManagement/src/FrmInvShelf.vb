@@ -237,6 +237,10 @@ Public Class FrmInvShelf
             Return ""
         End If
 
+        If actButton Is Nothing Then
+            MessageBox.Show(getMessage("กรุณาเลือกรายการที่ต้องการแก้ไข"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Return ""
+        End If
         ' An empty Shelf means this cell has no saved shelf yet, so the save below inserts rather
         ' than updates.
         Dim ret As String = actButton.Shelf
@@ -279,6 +283,25 @@ Public Class FrmInvShelf
                         MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 4, "10") & vbCrLf & getMessage("เลขเรียกสิ้นสุดมีอยู่แล้วในชั้น ""{0}"" ", row.Item("shelfname").ToString), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         Return ""
                     End If
+                End If
+            Next
+        End If
+
+        ' A shelf lying wholly inside the new range matches neither query above, so shelves whose
+        ' start falls inside the new range are checked as well.
+        strSQL = "select shelfname, callnostartsort, unitstartsort, copystartsort "
+        strSQL &= "from lib_invbookshelf where invbcid=:invbcid and shelfid!=:shelfid "
+        strSQL &= "and shelfstatus=1 and callnostartsort between :initsort and :endsort "
+        tb = dbExecute.GetRows(strSQL, New BelsaVik.Database.SQLParam(":invbcid", _caseid, OracleDbType.Varchar2, 100) _
+                            , New BelsaVik.Database.SQLParam(":shelfid", If(ret = "", " ", ret), OracleDbType.Varchar2, 100) _
+                            , New BelsaVik.Database.SQLParam(":initsort", initcallnosort, OracleDbType.Varchar2, 100) _
+                            , New BelsaVik.Database.SQLParam(":endsort", endcallnosort, OracleDbType.Varchar2, 100))
+        If tb IsNot Nothing AndAlso tb.Rows.Count > 0 Then
+            For Each row As DataRow In tb.Rows
+                If InvItemCompare(row.Item("callnostartsort").ToString, row.Item("unitstartsort").ToString, row.Item("copystartsort").ToString, initcallnosort, initunitsort, initcopysort) >= 0 _
+                    AndAlso InvItemCompare(row.Item("callnostartsort").ToString, row.Item("unitstartsort").ToString, row.Item("copystartsort").ToString, endcallnosort, endunitsort, endcopysort) <= 0 Then
+                    MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 4, "10") & vbCrLf & getMessage("เลขเรียกสิ้นสุดมีอยู่แล้วในชั้น ""{0}"" ", row.Item("shelfname").ToString), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    Return ""
                 End If
             Next
         End If

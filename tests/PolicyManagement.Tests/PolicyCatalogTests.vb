@@ -71,6 +71,25 @@ Partial Public Class PolicyJobTests
     End Sub
 
     <Fact>
+    Public Sub M20_AShelfWhoseRangeTakesInAnotherShelfIsRefused()
+        db.Execute("insert into lib_invfloor (floorid, floorname, locationid) values (901, 'Floor 901', 1)")
+        db.Execute("insert into lib_invbookcase (invbcid, invbcname, floorid, caserow, casecol) values (901, 'Case 901', 901, '1', '2')")
+        Dim shelves As New PolicyManagement.FrmInvShelf("901")
+        shelves.Show()
+        Dim cells = Session.Find(Of TableLayoutPanel)(shelves, "tlpCase").Controls.OfType(Of Button).ToList
+        For Each s In {"0 Inner 300 399", "1 Outer 100 599"}
+            Dim p = s.Split(" "c)
+            cells(CInt(p(0))).PerformClick()
+            Session.Find(Of TextBox)(shelves, "txtShelf").Text = p(1)
+            Session.Find(Of TextBox)(shelves, "txtInitCallNo").Text = p(2)
+            Session.Find(Of TextBox)(shelves, "txtEndCallNo").Text = p(3)
+            Session.Answering("OK", Sub() Session.Find(Of Button)(shelves, "btnSuccess").PerformClick())
+        Next
+        Assert.Equal("Inner", Scalar("select listagg(shelfname, ',') within group (order by shelfname) from lib_invbookshelf where invbcid=901"))
+        shelves.Close()
+    End Sub
+
+    <Fact>
     Public Sub M22_AnIndexRuleOfATagAndTypeIsTakenOnce()
         db.Execute("delete from lib_ipolicy where type='CALLLOCAL'")
         For Each expected In {DialogResult.OK, DialogResult.None}
