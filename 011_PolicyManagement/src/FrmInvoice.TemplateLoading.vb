@@ -34,7 +34,11 @@ Partial Public Class FrmInvoice
                 Dim myPic As Image = Image.FromFile(logoPath)
                 ' Images wider than 80 px are scaled toward 60x60; narrower ones are saved as
                 ' loaded.
-                If myPic.Width > 80 Then myPic = ResizeImage(myPic, New Size(60, 60), True)
+                If myPic.Width > 80 Then
+                    Dim srcPic As Image = myPic
+                    myPic = ResizeImage(srcPic, New Size(60, 60), True)
+                    srcPic.Dispose()
+                End If
 
                 Dim strfilePath As String = Environment.CurrentDirectory
                 ' The image is written to the working directory first because UploadFile sends a
@@ -372,7 +376,7 @@ Partial Public Class FrmInvoice
     Public Sub Load_TemplateView(ByVal invdtemplateid As String, Optional ByVal ViewDisplay As Boolean = False)
         ' Only the header is cleared before the try; the body and footer are cleared inside it, so
         ' an earlier exception leaves them as they were.
-        pnlHeader.Controls.Clear()
+        ClearAndDispose(pnlHeader)
         Try
             ''''''''''''''''''''''''' Header ''''''''''''''''''''''''''''''''
             If Print_type = 1 Then
@@ -396,7 +400,7 @@ Partial Public Class FrmInvoice
                 ' row as a label in pnlHeader.
                 If row("display").ToString = "Logo" Then
                     pnlPic.Visible = True
-                    pnlPic.Controls.Clear()
+                    ClearAndDispose(pnlPic)
                     Dim pnlLbl As New Button
                     Dim VisibleText As Boolean
                     If row("VISIBLETEXT").ToString() = "1" Then
@@ -420,7 +424,7 @@ Partial Public Class FrmInvoice
             Next
 
             ''''''''''''''''''''''''' Body ''''''''''''''''''''''''''''''''
-            pnlbody.Controls.Clear()
+            ClearAndDispose(pnlbody)
             drows = dtTemplateData.Select("INVDPART = 2")
             For Each row As DataRow In drows.Reverse()
                 Dim pnlLbl As New Label
@@ -430,7 +434,7 @@ Partial Public Class FrmInvoice
             Next
 
             ''''''''''''''''''''''''' Footer ''''''''''''''''''''''''''''''''
-            pnlfooter.Controls.Clear()
+            ClearAndDispose(pnlfooter)
             drows = dtTemplateData.Select("INVDPART = 3")
             For Each row As DataRow In drows.Reverse()
                 Dim pnlLbl As New Label
@@ -438,9 +442,23 @@ Partial Public Class FrmInvoice
                 pnlfooter.Controls.Add(pnlLbl)
                 pnlLbl.Dock = DockStyle.Top
             Next
+            ' The selected label was released above; the selection goes to its new label of the
+            ' same name.
+            If CurrentLabel IsNot Nothing Then CurrentLabel = Me.Controls.Find(CurrentLabel.Name, True).OfType(Of Label).FirstOrDefault
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", FormID, 7, "1") & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
+    End Sub
+
+    Private Sub ClearAndDispose(ByVal pnl As Control)
+        Dim removed As New List(Of Control)
+        For Each c As Control In pnl.Controls
+            removed.Add(c)
+        Next
+        pnl.Controls.Clear()
+        For Each c As Control In removed
+            c.Dispose()
+        Next
     End Sub
 
     Public Function PrepareLabel(ByVal row As DataRow, Optional ByVal ViewDisplay As Boolean = False) As Label
