@@ -212,7 +212,7 @@ Public Class FrmLocation
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", FormID, 2, "2") & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
-        Return True
+        Return False
     End Function
 
     Private Function UpdateID() As Boolean
@@ -254,7 +254,7 @@ Public Class FrmLocation
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", FormID, 3, "2") & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
-        Return True
+        Return False
     End Function
 
     Private Sub DeleteLocation()
