@@ -127,6 +127,7 @@ Public Class FrmOfficer
                         memberid = formContract.sMemberID
                     End If
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
         Else
@@ -157,8 +158,8 @@ Public Class FrmOfficer
     Private Sub btnViewOfficerGroup_Click(sender As Object, e As EventArgs)
 
         Dim f As Form
-        If Me.cboOfficerGroup.SelectedIndex <> 0 Then
-            f = New FrmOfficerGroup(OpenMode.View_Record, Me.cboOfficerGroup.SelectedIndex.ToString)
+        If Me.cboOfficerGroup.SelectedIndex >= 0 Then
+            f = New FrmOfficerGroup(OpenMode.View_Record, Me.cboOfficerGroup.SelectedValue.ToString)
             f.Show()
         End If
 
@@ -167,6 +168,8 @@ Public Class FrmOfficer
 
     Private Sub btnClear_Click(sender As System.Object, e As System.EventArgs) Handles btnClear.Click
         objOfficer = New Officer
+        officerID = ""
+        memberid = ""
         txtMemberName.Text = ""
 
         txtUsername.Text = ""
@@ -363,7 +366,7 @@ Public Class FrmOfficer
         Else
             '-- update 
             objOfficer.Username = POMod.cleanstr(txtUsername.Text)
-            If txtPassword.Text = "" Then
+            If Trim(txtPassword.Text) = "" Then
                 objOfficer.Password = ""
             Else
                 objOfficer.Password = BelsaVik.MD5.GetHast(txtPassword.Text.Trim)
