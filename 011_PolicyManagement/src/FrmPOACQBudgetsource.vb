@@ -102,8 +102,8 @@ Public Class FrmPOACQBudgetsource
 
     End Sub
     Private Sub InsertNewBG()
-        ' TextLength counts spaces, while the saved value is trimmed.
-        If txtBGSourceName.TextLength = 0 Then
+        ' The name is checked after trimming, as the saved value is trimmed.
+        If Trim(txtBGSourceName.Text).Length = 0 Then
             MessageBox.Show(getMessage("กรุณาระบุชื่อแหล่งที่มาของงบประมาณ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If
@@ -207,8 +207,16 @@ Public Class FrmPOACQBudgetsource
             strSQL = "select bgsourcename from lib_acqbudgetsource where USEFLAG=:useflag"
             strSQL &= " and bgsourcename=:bgsourcename"
 
-            Dim sStatus As String = Pdb.GetResult(strSQL, New SQLParam(":useflag", cboStatus.SelectedValue.ToString, OracleDbType.Varchar2, 100), _
-                                                  New SQLParam(":bgsourcename", txtBGSourceName.Text, OracleDbType.Varchar2, 4000))
+            Dim sStatus As String
+            If mode = 3 Then
+                strSQL &= " and bgsourceid <> :bgsourceid"
+                sStatus = Pdb.GetResult(strSQL, New SQLParam(":useflag", cboStatus.SelectedValue.ToString, OracleDbType.Varchar2, 100), _
+                                        New SQLParam(":bgsourcename", Trim(txtBGSourceName.Text), OracleDbType.Varchar2, 4000), _
+                                        New SQLParam(":bgsourceid", BGsourceID, OracleDbType.Varchar2, 100))
+            Else
+                sStatus = Pdb.GetResult(strSQL, New SQLParam(":useflag", cboStatus.SelectedValue.ToString, OracleDbType.Varchar2, 100), _
+                                        New SQLParam(":bgsourcename", Trim(txtBGSourceName.Text), OracleDbType.Varchar2, 4000))
+            End If
 
             ' View mode skips the duplicate check and only closes with OK.
             If mode = 2 Then
