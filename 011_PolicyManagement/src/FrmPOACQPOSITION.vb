@@ -74,6 +74,12 @@ Public Class FrmPOACQPOSITION
             Return False
         End If
     End Function
+    Private Function CheckPosOther(ByVal name As String) As Boolean
+        Dim db As New BelsaVik.Database.DbExecute
+        strSQL = "select * from lib_acqposition where positionnamethai = :name and positionid <> :positionid"
+        Dim dbWS As DataTable = db.GetRows(strSQL, New BelsaVik.Database.SQLParam(":name", name), New BelsaVik.Database.SQLParam(":positionid", PositionID))
+        Return dbWS Is Nothing OrElse dbWS.Rows.Count = 0
+    End Function
     Private Sub InsertNew()
         Dim db As New BelsaVik.Database.DbExecute
 
@@ -111,6 +117,8 @@ Public Class FrmPOACQPOSITION
         If txtACQPositionNameTh.Text = "" Then
             MessageBox.Show(Me.getMessage("กรุณาระบุชื่อตำแหน่งกรรมการตรวจรับ (ภาษาไทย)"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
+        ElseIf Not CheckPosOther(txtACQPositionNameTh.Text) Then
+            MessageBox.Show("ชื่อตำแหน่งกรรมการตรวจรับ (ภาษาไทย) ซ้ำ", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Else
             strSQL = " update lib_acqposition set "
             strSQL &= " positionnamethai = '" & Replace(txtACQPositionNameTh.Text, "'", "''") & "' ,"
