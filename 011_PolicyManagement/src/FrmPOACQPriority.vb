@@ -173,6 +173,9 @@ Public Class FrmPOACQPriority
         strSQL += " where prioid = " & prioid
         Dim db As New BelsaVik.Database.DbExecute
         Dim dt As DataTable = db.GetRows(strSQL)
+        If dt Is Nothing OrElse dt.Rows.Count = 0 Then
+            Exit Sub
+        End If
         txtACQPriorityName.Text = dt.Rows(0).Item("PRIONAME").ToString
         txtACQPriorityNameEng.Text() = dt.Rows(0).Item("PRIONAMEENG").ToString
         txtACQPriorityDesc.Text = dt.Rows(0).Item("PRIODESCRIPT").ToString
