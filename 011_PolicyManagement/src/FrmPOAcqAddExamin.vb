@@ -196,8 +196,8 @@ Public Class FrmPOAcqAddExamin
             If LocalSettings.Default.SysCulture.ToString = "en" Then
 
 
-                ' In English culture only positionnameeng is matched.
-                strSQL = "select positionid from lib_acqposition where positionnameeng = :posname"
+                ' In English culture the English name is matched, or the Thai name when the English name is null.
+                strSQL = "select positionid from lib_acqposition where nvl(positionnameeng,positionnamethai) = :posname"
             Else
 
                 strSQL = "select positionid from lib_acqposition where positionnamethai = :posname"
@@ -216,6 +216,7 @@ Public Class FrmPOAcqAddExamin
             Return posid
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 4, 1) + vbNewLine + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Throw
         End Try
     End Function
     ''' <summary>
@@ -275,7 +276,6 @@ Public Class FrmPOAcqAddExamin
             trans = dbExec2.Conn.BeginTransaction()
             Comm.Transaction = trans
             Try
-                Dim dr As OracleDataReader
                 Dim useflag As String = ""
                 Dim defaultflag As String = ""
                 Dim newid As String = ""
@@ -292,27 +292,26 @@ Public Class FrmPOAcqAddExamin
                     defaultflag = "0"
                 End If
 
+                If defaultflag = "1" Then
+                    strSQL = "update lib_acqexaminteam set DEFAULTFLAG=0 where DEFAULTFLAG=1"
+                    Comm.CommandText = strSQL
+                    Comm.Parameters.Clear()
+                    Comm.ExecuteNonQuery()
+                End If
+
                 'เพิ่มข้อมูล
                 strSQL = "insert into lib_acqexaminteam(EXCTEAMDESC,DEFAULTFLAG,USEFLAG) values("
                 strSQL &= ":excteamdesc"
                 strSQL &= "," & defaultflag & ""
                 strSQL &= "," & useflag & ")"
+                strSQL &= " returning EXCTEAMID into :newid"
                 Comm.CommandText = strSQL
                 Comm.Parameters.Clear()
                 Comm.Parameters.Add("excteamdesc", OracleDbType.Varchar2).Value = txtTeam.Text
+                Comm.Parameters.Add("newid", OracleDbType.Decimal).Direction = ParameterDirection.Output
                 Comm.ExecuteNonQuery()
+                newid = Comm.Parameters("newid").Value.ToString
                 Comm.Parameters.Clear()
-
-                'หาข้อมูลล่าสุดที่เพิ่ม
-                strSQL = "select max(EXCTEAMID) as EXCTEAMID from lib_acqexaminteam"
-                newid = ""
-                Comm.CommandText = strSQL
-                dr = Comm.ExecuteReader()
-                If dr.HasRows Then
-                    dr.Read()
-                    newid = dr.Item("EXCTEAMID").ToString
-                End If
-                dr.Close()
 
                 'เพิ่มคณะกรรมการ
                 For Each row As DataGridViewRow In dgvExamineInTeam.Rows
@@ -481,6 +480,7 @@ Public Class FrmPOAcqAddExamin
                 Dim frm As Form = o.getForm
                 ' The search type is set after getForm and before ShowDialog.
                 o.sSearchType = 2
+                UserID = ""
 
                 If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                     UserID = o.sMemberID
@@ -492,8 +492,8 @@ Public Class FrmPOAcqAddExamin
             MessageBox.Show(getMessage("ไม่พบ Project Patron"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End If
         Load_Position()
-        ' UserID is a field and is not cleared. After a cancelled search the last chosen member is
-        ' tried again, and is_Repeat rejects it while it is still in the grid.
+        ' UserID is a field and is cleared before each search, so a cancelled search adds no
+        ' member.
         If UserID = "" Then Exit Sub
         If is_Repeat(UserID) Then
             MessageBox.Show(getMessage("คณะกรรมการตรวจรับซ้ำ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
