@@ -4,6 +4,7 @@ Public Class FrmPOAcqAddPosSugg
     Dim _TYPE As Integer = Nothing
     Dim strSQL As String = ""
     Dim formId As Integer = 129
+    Dim dbSave As New DbExecute
 
     ''' <summary>
     ''' type selects the list: 0 for print books (lib_acqpossuggest), 1 for e-books
@@ -80,6 +81,7 @@ Public Class FrmPOAcqAddPosSugg
 
     Private Function Insert_Possuggest() As Boolean
         Dim db As New DbExecute
+        dbSave = db
         Try
             strSQL = "insert into lib_acqpossuggest(positionid,locationid)"
             ' The location comes from LibConfig.LocationID, not from the dialog.
@@ -97,6 +99,7 @@ Public Class FrmPOAcqAddPosSugg
 
     Private Function Insert_EPossuggest() As Boolean
         Dim db As New DbExecute
+        dbSave = db
         Try
             strSQL = "insert into lib_acqepossuggest(positionid,locationid)"
             strSQL &= " values(" & cmbPosition.SelectedValue.ToString & "," & BelsaVik.Library.LibConfig.LocationID & ")"
@@ -115,7 +118,6 @@ Public Class FrmPOAcqAddPosSugg
         If cmbPosition.SelectedValue.ToString = "9999" Then
             MessageBox.Show(getMessage("กรุณาเลือกข้อมูล"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Else
-            Dim db As New DbExecute
             Select Case _TYPE
                 Case 0 'เป็นรูปเล่ม
                     If Insert_Possuggest() = True Then
@@ -123,7 +125,7 @@ Public Class FrmPOAcqAddPosSugg
                         Me.DialogResult = Windows.Forms.DialogResult.OK
                         Me.Close()
                     Else
-                        MessageBox.Show(db.GetError.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        MessageBox.Show(dbSave.GetError.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Me.DialogResult = Windows.Forms.DialogResult.Retry
                         Me.Close()
                     End If
@@ -134,7 +136,7 @@ Public Class FrmPOAcqAddPosSugg
                         Me.DialogResult = Windows.Forms.DialogResult.OK
                         Me.Close()
                     Else
-                        MessageBox.Show(db.GetError.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        MessageBox.Show(dbSave.GetError.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Me.DialogResult = Windows.Forms.DialogResult.Retry
                         Me.Close()
                     End If
