@@ -59,11 +59,12 @@ Partial Public Class FrmPOAcqMain
 
     ''' <summary>
     ''' Fires whenever the grid selection moves, including when it is cleared. When CurrentRow is
-    ''' Nothing, the NullReferenceException lands in the Catch and shows a message.
+    ''' Nothing, the handler stops after resetting the panel.
     ''' </summary>
     Private Sub dgvDocList_SelectionChanged(sender As Object, e As EventArgs) Handles dgvDocList.SelectionChanged
         Try
             editpanel(pnldata, 0)
+            If dgvDocList.CurrentRow Is Nothing Then Exit Sub
             ' CInt throws on a non-numeric DOCID before the next line runs, so documentid keeps
             ' the previous document's id in that case.
             CurrentDocument(CInt(dgvDocList.CurrentRow.Cells("DOCID").Value.ToString))
@@ -102,7 +103,7 @@ Partial Public Class FrmPOAcqMain
 
         downloadUrl = GetPicParameter()
         Try
-            If Not downloadUrl.ToLower.StartsWith("http://") Then
+            If Not downloadUrl.ToLower.StartsWith("http://") AndAlso Not downloadUrl.ToLower.StartsWith("https://") Then
                 downloadUrl = "http://" & downloadUrl
             End If
             Dim down = New Net.WebClient()
@@ -239,7 +240,7 @@ Partial Public Class FrmPOAcqMain
                     title_italic = True
                     ชื่อเอกสาร.Font = New Font(ชื่อเอกสาร.Font, FontStyle.Italic Or FontStyle.Underline)
                 End If
-                If CInt(dr("titleitalic")) = 1 And CInt(dr("titleunderline")) = 1 Then
+                If CInt(dr("titlebold")) = 1 And CInt(dr("titleitalic")) = 1 Then
                     title_italic = True
                     title_under = True
                     ชื่อเอกสาร.Font = New Font(ชื่อเอกสาร.Font, FontStyle.Bold Or FontStyle.Italic Or FontStyle.Underline)
@@ -313,7 +314,7 @@ Partial Public Class FrmPOAcqMain
                     no_italic = True
                     เลขที่เอกสาร.Font = New Font(เลขที่เอกสาร.Font, FontStyle.Italic Or FontStyle.Underline)
                 End If
-                If CInt(dr("docnoitalic")) = 1 And CInt(dr("docnounderline")) = 1 Then
+                If CInt(dr("docnobold")) = 1 And CInt(dr("docnoitalic")) = 1 Then
                     no_italic = True
                     no_under = True
                     เลขที่เอกสาร.Font = New Font(เลขที่เอกสาร.Font, FontStyle.Bold Or FontStyle.Italic Or FontStyle.Underline)
@@ -385,7 +386,7 @@ Partial Public Class FrmPOAcqMain
                     date_italic = True
                     วันที่พิมพ์.Font = New Font(วันที่พิมพ์.Font, FontStyle.Italic Or FontStyle.Underline)
                 End If
-                If CInt(dr("dateitalic")) = 1 And CInt(dr("dateunderline")) = 1 Then
+                If CInt(dr("datebold")) = 1 And CInt(dr("dateitalic")) = 1 Then
                     date_italic = True
                     date_under = True
                     วันที่พิมพ์.Font = New Font(วันที่พิมพ์.Font, FontStyle.Bold Or FontStyle.Italic Or FontStyle.Underline)
@@ -401,7 +402,7 @@ Partial Public Class FrmPOAcqMain
         ' loaded.
         downloadUrl = GetPicParameter()
         Try
-            If Not downloadUrl.ToLower.StartsWith("http://") Then
+            If Not downloadUrl.ToLower.StartsWith("http://") AndAlso Not downloadUrl.ToLower.StartsWith("https://") Then
                 downloadUrl = "http://" & downloadUrl
             End If
             Dim down = New Net.WebClient()
