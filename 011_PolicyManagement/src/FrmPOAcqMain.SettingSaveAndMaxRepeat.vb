@@ -156,13 +156,19 @@ Partial Public Class FrmPOAcqMain
             Dim sql = New DbExecute
             Dim param() As SQLParam = {New SQLParam(":fontname", txtFontname.Text, OracleDbType.Varchar2, 100), New SQLParam(":enfontname", txtEnFont.Text, OracleDbType.Varchar2, 100)}
             sql.Execute(strSQL, param)
+            If sql.GetError <> "" Then
+                MessageBox.Show(sql.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End Try
 
         'create name setting to other form
         Dim doc = New DocumentLayout
-        ' docPath must be set before Load_Setting. This runs outside the Try above, so the layout
-        ' is reapplied to printDoc even when the update threw.
+        ' docPath must be set before Load_Setting. This runs only when the update above did not
+        ' fail.
         doc.docPath = My.Application.Info.DirectoryPath & "\Acquisition\Document\RptReportHeader.rdlc"
         doc.Load_Setting()
         doc.setDocumentLayout(printDoc, False)
@@ -274,12 +280,14 @@ Partial Public Class FrmPOAcqMain
         If MessageBox.Show(getMessage("ยืนยันการลบตำแหน่งที่เลือกออกจากการเสนอซื้อทรัพยากรหรือไม่ ?"), "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             Try
                 strSQL = "delete from lib_acqpossuggest"
-                ' The delete filters on position only, so rows for these positions are removed for
-                ' every location, not only for the current one.
+                ' The delete filters on position and the current location, so other locations'
+                ' rows for these positions are kept.
                 strSQL &= " where positionid in (" & strpositionid & ")"
+                strSQL &= " and locationid= :locationid"
 
                 Dim db = New DbExecute
-                db.Execute(strSQL)
+                Dim param() As SQLParam = {New SQLParam(":locationid", Library.LibConfig.LocationID, OracleDbType.Varchar2, 100)}
+                db.Execute(strSQL, param)
                 If db.GetError = "" Then
                     MessageBox.Show(getMessage("บันทึกข้อมูลเรียบร้อย"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Load_PTPosition()
