@@ -179,7 +179,7 @@ Partial Public Class FrmPOAcqMain
             MessageBox.Show(getMessage("กรุณาระบุวงเงินสุงสุดที่สามารถยืมได้ต่อครั้ง"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             txtACQCashMaxLimit.Select()
 
-        ElseIf CDbl(txtACQCashNormal.Text) <= 0 Then
+        ElseIf Not IsNumeric(txtACQCashNormal.Text) OrElse CDbl(txtACQCashNormal.Text) <= 0 Then
             MessageBox.Show(getMessage("กรุณาระบุวงเงินการจัดซื้อกรณีเร่งด่วน (เบิกเงินสด)มากกว่า 0"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             txtACQCashNormal.Select()
 
@@ -204,7 +204,7 @@ Partial Public Class FrmPOAcqMain
         Load_CashPolicy()
     End Sub
     Private Sub txtACQCashNormal_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtACQCashNormal.Leave
-        If txtACQCashNormal.Text.Trim = "" Then
+        If txtACQCashNormal.Text.Trim = "" OrElse Not IsNumeric(txtACQCashNormal.Text) Then
             Return
         End If
         ' Reformats on leaving the box, for example "1234.5" becomes "1,234.50". An empty box is
