@@ -326,6 +326,27 @@ Public Class ListJobTests
     End Sub
 
     <Fact>
+    Public Sub T03_AControlTagIsDeletedFromTheReviewFilesRecords()
+        Dim word As String = "Ct" & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim bibs = TitledBibs(word)
+        For Each b In bibs
+            db.Execute("insert into lib_bibdirdf (bibid, tagid, indicator1, indicator2, subfield, linenumber) values (:b, '005', ' ', ' ', '20240101000000.0', 2)", New SQLParam(":b", b))
+        Next
+        Dim update = Session.OpenFromMenu(New FrmMenu(False), "mnuGlobalUpdate")
+        Dim command = SentToCommands(update, SavedReviewFile(word)(1))
+        Session.Find(Of ComboBox)(command, "cmbScope").SelectedIndex = 2
+        Dim tag = Session.Find(Of ucCommandTag)(command, "ucCommandTag")
+        Dim commands = Session.Find(Of ComboBox)(tag, "cmbCommand")
+        commands.SelectedItem = commands.Items.Cast(Of DataRowView).First(Function(r) CStr(r("cmdname")) = "Delete tag")
+        ' A control tag loads no indicator lists.
+        Session.Find(Of TextBox)(tag, "txtTag1").Text = "005"
+        Session.Raise(tag, "btnPreview_Click", Nothing, EventArgs.Empty)
+        Session.Answering("OK", Sub() Session.Raise(command, "btnUpdate_Click", Nothing, EventArgs.Empty))
+        update.Close()
+        Assert.Equal({"0", "0", "1"}, bibs.Select(Function(b) Scalar("select count(*) from lib_bibdirdf where bibid=:b and tagid='005'", New SQLParam(":b", b))))
+    End Sub
+
+    <Fact>
     Public Sub T01_ACodeChosenFromItsValueMenuIsSearchedByTheCode()
         Dim frm As New FrmCreateList(FrmCreateList.ListType.CreateList, CreateListType.Patron, "", "")
         frm.Show()
