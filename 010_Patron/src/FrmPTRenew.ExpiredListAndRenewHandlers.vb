@@ -151,6 +151,9 @@ Partial Public Class FrmPTRenew
                 ' connection is always closed.
                 dbx.CloseConn()
             End Try
+        Else
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "08", FormID, 11, 0) & vbCrLf & dbx.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Return False
         End If
         Return True
     End Function
@@ -212,6 +215,7 @@ Partial Public Class FrmPTRenew
         End Try
     End Function
     Private Sub dgvExpired_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvExpired.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         ' The tab is shown first: Mono shows no text set in a tab page's boxes before their first showing.
         TabControl1.SelectedIndex = 2
         txtUserCode.Text = dgvExpired.Item("colUsercode", e.RowIndex).Value.ToString
@@ -385,12 +389,16 @@ Partial Public Class FrmPTRenew
         End If
     End Sub
     Private Sub dtpsexpiredate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpsexpiredate.ValueChanged
+        If cbosfilter.SelectedIndex = -1 Then
+            Exit Sub
+        End If
         ' The picked date is passed as yyyyMMdd text together with the selected filter id.
         ShowUserExpired(cbosfilter.SelectedValue.ToString, dtpsexpiredate.Value.ToString("yyyyMMdd"))
     End Sub
 #End Region
 
     Private Sub dgvWillExpire_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvWillExpire.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         ' The tab is shown first: Mono shows no text set in a tab page's boxes before their first showing.
         TabControl1.SelectedIndex = 2
         txtUserCode.Text = dgvWillExpire.Item("colWUsercode", e.RowIndex).Value.ToString
