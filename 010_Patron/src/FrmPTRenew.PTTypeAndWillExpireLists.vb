@@ -84,7 +84,7 @@ Partial Public Class FrmPTRenew
                     Exit Sub
                 End If
                 Dim lstuserid As List(Of String) = getpttypeuserselect()
-                If lstuserid.Count = 0 Then
+                If IsNothing(lstuserid) OrElse lstuserid.Count = 0 Then
                     MessageBox.Show("โปรดระบุรหัสสมาชิกที่ต้องการต่ออายุ")
                     Me.Cursor = Cursors.Default
                     Exit Sub
