@@ -518,7 +518,7 @@ Partial Public Class FrmPTRenew
                     Exit Sub
                 End If
                 Dim lstuid As List(Of String) = getfacultyuserselect()
-                If lstuid.Count = 0 Then
+                If IsNothing(lstuid) OrElse lstuid.Count = 0 Then
                     MessageBox.Show("โปรดระบุรหัสสมาชิกที่ต้องการต่ออายุ")
                     Me.Cursor = Cursors.Default
                     Exit Sub
