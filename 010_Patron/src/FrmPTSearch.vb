@@ -519,8 +519,9 @@ Public Class FrmPTSearch
                     Userid = dgvSearchResult.Item("uUserid", rowindex).Value
                     MemberID = PTUser.getMemberid(Userid)
                     If isMainForm = True Then
-                        Dim f As New FrmPTMember(2, MemberID)
-                        f.ShowDialog()
+                        Using f As New FrmPTMember(2, MemberID)
+                            f.ShowDialog()
+                        End Using
                     End If
                 ElseIf searchtype = PTSearch.OFFICER Then
                     OfficerID = dgvSearchResult.Item("uOfficerid", rowindex).Value
