@@ -386,6 +386,8 @@ Public Class CirDeposit
                 End Try
 
             End If
+        Else
+            complete = False
         End If
         Return complete
     End Function
@@ -502,6 +504,8 @@ Public Class CirDeposit
                     dbR.CloseConn()
 
                 End Try
+            Else
+                complete = False
             End If
         End If
 
