@@ -211,6 +211,16 @@ Public Class PatronJobTests
     End Sub
 
     <Fact>
+    Public Sub AnExpiryDatePickedBeforeAFilterKeepsTheExpiredList()
+        Dim form = CType(Session.OpenFromMenu(menu, "mnuPTRenew"), Patron.FrmPTRenew)
+        Dim grid = Session.Find(Of DataGridView)(form, "dgvExpired")
+        Dim listed As Integer = grid.Rows.Count
+        Session.Find(Of DateTimePicker)(form, "dtpsexpiredate").Value = Date.Today.AddDays(-1)
+        Assert.Equal(listed, grid.Rows.Count)
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub ACardDeletedInThePatronWindowIsRecoveredFromTheList()
         ' Two cards of patron 1002: one deleted in the patron window, one by a status change
         ' (which writes userstatus and status 4).
