@@ -115,8 +115,8 @@ Public Class PTType
             strSQL &= " values( lib_pttype_seq.nextval, :pttypenamethai,"
             strSQL &= " :pttypenameeng, :pttypestatus, :ptgid)"
             Params = New BelsaVik.Database.SQLParam() {
-            New BelsaVik.Database.SQLParam(":pttypenamethai", Replace(NameTH, "'", "''"), OracleClient.OracleDbType.Varchar2, 100),
-            New BelsaVik.Database.SQLParam(":pttypenameeng", Replace(NameEN, "'", "''"), OracleClient.OracleDbType.Varchar2, 100),
+            New BelsaVik.Database.SQLParam(":pttypenamethai", NameTH, OracleClient.OracleDbType.Varchar2, 100),
+            New BelsaVik.Database.SQLParam(":pttypenameeng", NameEN, OracleClient.OracleDbType.Varchar2, 100),
             New BelsaVik.Database.SQLParam(":pttypestatus", Statusid.ToString, OracleClient.OracleDbType.Varchar2, 100),
             New BelsaVik.Database.SQLParam(":ptgid", PTGID.ToString, OracleClient.OracleDbType.Varchar2, 100)}
             Dim db As New BelsaVik.Database.DbExecute
@@ -145,8 +145,8 @@ Public Class PTType
             strSQL &= " ptgid = :ptgid"
             strSQL &= " where pttypeid = :pttypeid"
             Params = New BelsaVik.Database.SQLParam() {
-            New BelsaVik.Database.SQLParam(":pttypenamethai", Replace(NameTH, "'", "''"), OracleClient.OracleDbType.Varchar2, 100),
-            New BelsaVik.Database.SQLParam(":pttypenameeng", Replace(NameEN, "'", "''"), OracleClient.OracleDbType.Varchar2, 100),
+            New BelsaVik.Database.SQLParam(":pttypenamethai", NameTH, OracleClient.OracleDbType.Varchar2, 100),
+            New BelsaVik.Database.SQLParam(":pttypenameeng", NameEN, OracleClient.OracleDbType.Varchar2, 100),
             New BelsaVik.Database.SQLParam(":pttypestatus", Statusid.ToString, OracleClient.OracleDbType.Varchar2, 100),
             New BelsaVik.Database.SQLParam(":ptgid", PTGID.ToString, OracleClient.OracleDbType.Varchar2, 100),
             New BelsaVik.Database.SQLParam(":pttypeid", TypeID, OracleClient.OracleDbType.Varchar2, 100)}

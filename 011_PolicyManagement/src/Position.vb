@@ -114,9 +114,9 @@ Public Class Position
             strSQL &= " values( lib_ptposition_seq.nextval, :positionnamethai, :positionnameeng,"
             strSQL &= " :positiondescript, :lineid, :positionstatus)"
             Params = New BelsaVik.Database.SQLParam() {
-            New BelsaVik.Database.SQLParam(":positionnamethai", Replace(NAMETH, "'", "''"), OracleClient.OracleDbType.Varchar2, 100),
-            New BelsaVik.Database.SQLParam(":positionnameeng", Replace(NAMEEN, "'", "''"), OracleClient.OracleDbType.Varchar2, 100),
-            New BelsaVik.Database.SQLParam(":positiondescript", Replace(DESCRIPTION, "'", "''"), OracleClient.OracleDbType.Varchar2, 100),
+            New BelsaVik.Database.SQLParam(":positionnamethai", NAMETH, OracleClient.OracleDbType.Varchar2, 100),
+            New BelsaVik.Database.SQLParam(":positionnameeng", NAMEEN, OracleClient.OracleDbType.Varchar2, 100),
+            New BelsaVik.Database.SQLParam(":positiondescript", DESCRIPTION, OracleClient.OracleDbType.Varchar2, 100),
             New BelsaVik.Database.SQLParam(":lineid", LineID.ToString, OracleClient.OracleDbType.Varchar2, 100),
             New BelsaVik.Database.SQLParam(":positionstatus", Statusid.ToString, OracleClient.OracleDbType.Varchar2, 100)}
             Dim db As New BelsaVik.Database.DbExecute
@@ -146,9 +146,9 @@ Public Class Position
             strSQL &= " positionstatus = :positionstatus "
             strSQL &= " where positionid = :positionid"
             Params = New BelsaVik.Database.SQLParam() {
-            New BelsaVik.Database.SQLParam(":positionnamethai", Replace(NAMETH, "'", "''"), OracleClient.OracleDbType.Varchar2, 100),
-            New BelsaVik.Database.SQLParam(":positionnameeng", Replace(NAMEEN, "'", "''"), OracleClient.OracleDbType.Varchar2, 100),
-            New BelsaVik.Database.SQLParam(":positiondescript", Replace(DESCRIPTION, "'", "''"), OracleClient.OracleDbType.Varchar2, 100),
+            New BelsaVik.Database.SQLParam(":positionnamethai", NAMETH, OracleClient.OracleDbType.Varchar2, 100),
+            New BelsaVik.Database.SQLParam(":positionnameeng", NAMEEN, OracleClient.OracleDbType.Varchar2, 100),
+            New BelsaVik.Database.SQLParam(":positiondescript", DESCRIPTION, OracleClient.OracleDbType.Varchar2, 100),
             New BelsaVik.Database.SQLParam(":lineid", LineID.ToString, OracleClient.OracleDbType.Varchar2, 100),
             New BelsaVik.Database.SQLParam(":positionstatus", Statusid.ToString, OracleClient.OracleDbType.Varchar2, 100),
             New BelsaVik.Database.SQLParam(":positionid", PositionID.ToString, OracleClient.OracleDbType.Varchar2, 100)}

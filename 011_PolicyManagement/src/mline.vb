@@ -103,8 +103,8 @@ Public Class mline
             strSQL += " :linenameeng, :linestatus)"
 
             lstP = New BelsaVik.Database.SQLParam() {
-                New BelsaVik.Database.SQLParam(":linenamethai", Replace(NAMETH, "'", "''"), Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100),
-                New BelsaVik.Database.SQLParam(":linenameeng", Replace(NAMEEN, "'", "''"), Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100),
+                New BelsaVik.Database.SQLParam(":linenamethai", NAMETH, Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100),
+                New BelsaVik.Database.SQLParam(":linenameeng", NAMEEN, Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100),
                 New BelsaVik.Database.SQLParam(":linestatus", Statusid.ToString, Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100)}
 
             dblib = New BelsaVik.Database.DbExecute
@@ -135,8 +135,8 @@ Public Class mline
             strSQL += " where lineid = :lineid"
 
             lstP = New BelsaVik.Database.SQLParam() {
-                New BelsaVik.Database.SQLParam(":linenamethai", Replace(NAMETH, "'", "''"), Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100),
-                New BelsaVik.Database.SQLParam(":linenameeng", Replace(NAMEEN, "'", "''"), Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100),
+                New BelsaVik.Database.SQLParam(":linenamethai", NAMETH, Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100),
+                New BelsaVik.Database.SQLParam(":linenameeng", NAMEEN, Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100),
                 New BelsaVik.Database.SQLParam(":linestatus", Statusid.ToString, Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100),
                 New BelsaVik.Database.SQLParam(":lineid", lineid.ToString, Oracle.ManagedDataAccess.Client.OracleDbType.Varchar2, 100)
             }
