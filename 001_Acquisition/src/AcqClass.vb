@@ -492,7 +492,7 @@ Public Class AcqClass
             strSQL &= " lib_ptagencies p,"
             strSQL &= " lib_ptemployee e,"
             strSQL &= " lib_ptuser u"
-            strSQL &= " where p.positionid = e.positionid"
+            strSQL &= " where p.agenciesid = e.agenciesid"
             strSQL &= " and pt.memberid   = :userid"
             strSQL &= " and pt.memberid = u.memberid"
             strSQL &= " and u.userid = e.userid"
