@@ -73,7 +73,7 @@ Public Class FrmSrlAtTag
         End If
 
         'check tag pattern.
-        If Not System.Text.RegularExpressions.Regex.IsMatch(tag, "[0-9]{3}") Then
+        If Not System.Text.RegularExpressions.Regex.IsMatch(tag, "^[0-9]{3}$") Then
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 2, "2") & vbNewLine & getMessage("เขตข้อมูลรูปแบบไม่ถูกต้อง"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return False
         End If

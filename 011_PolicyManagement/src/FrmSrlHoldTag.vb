@@ -81,7 +81,7 @@ Public Class FrmSrlHoldTag
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 2, "1") & vbNewLine & getMessage("กรุณากรอกข้อมูลทุกช่องที่มีเครื่องหมาย *"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return False
         End If
-        If Not Regex.IsMatch(tag, "[0-9]{3}") Then
+        If Not Regex.IsMatch(tag, "^[0-9]{3}$") Then
             'เขตข้อมูลไม่ถูกต้อง
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 2, "2") & vbNewLine & getMessage("เขตข้อมูลรูปแบบไม่ถูกต้อง"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return False
