@@ -97,6 +97,7 @@ Public Class AuthFrmManagePolicy
                         cbRepeat.Checked = False
                         Repeatable = "0"
                 End Select
+                txtTagID.Enabled = False
         End Select
     End Sub
 
@@ -128,7 +129,7 @@ Public Class AuthFrmManagePolicy
                 strSQL &= " set TAGNAME = '" & Replace(txtTagName.Text, "'", "''") & "', "
                 strSQL &= " DESCRIPTION = '" & Replace(txtDescription.Text, "'", "''") & "', "
                 strSQL &= " REPEATABLE = '" & Repeatable & "'"
-                ' Keyed on the ID passed in, not on txtTagID, so a changed ID is not saved.
+                ' Keyed on the ID passed in; txtTagID is disabled in edit mode.
                 strSQL &= " where TAGID = '" & Replace(TagID, "'", "''") & "' "
 
                 Dim db As DbExecute
