@@ -114,7 +114,7 @@ Public Class AuthFrmManageLinkBib
         If Flag = "insert" Then
             ' TypeID follows the combo only in insert mode. In edit mode it keeps the type passed
             ' to the constructor.
-            TypeID = cmbAuthType.SelectedIndex.ToString
+            TypeID = Convert.ToString(cmbAuthType.SelectedValue)
         End If
         LoadAuthTag()
     End Sub
@@ -160,15 +160,17 @@ Public Class AuthFrmManageLinkBib
     Private Sub btnOK_Click(sender As System.Object, e As System.EventArgs) Handles btnOK.Click
         Dim strLnkTypeId As String = ""
         strSQL = "select LNKTYPEID from LIB_AUTHLINKTYPE "
-        strSQL &= " where TAGID = '" & SqlText(cmbTagDetail.SelectedValue.ToString) & "'  "
+        strSQL &= " where TAGID = '" & SqlText(Convert.ToString(cmbTagDetail.SelectedValue)) & "'  "
         strSQL &= " and TYPEID = '" & SqlText(TypeID) & "'"
         strSQL &= " order by LNKTYPEID ASC"
         Dim obj_A As New DbExecute
         dt = obj_A.GetRows(strSQL)
-        ' LNKTYPEID is taken only when exactly one row matches. Otherwise it stays empty and the
-        ' queries below use an empty value.
+        ' LNKTYPEID is taken only when exactly one row matches. Otherwise nothing is saved.
         If dt.Rows.Count = 1 Then
             strLnkTypeId = dt.Rows(0)("LNKTYPEID").ToString
+        Else
+            MessageBox.Show(getMessage("ไม่พบประเภทการเชื่อมโยง"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
         End If
 
         ' Any row with this tag under a different link type blocks the save. Rows under the same
@@ -191,17 +193,35 @@ Public Class AuthFrmManageLinkBib
             Exit Sub
         End If
 
-        ' In edit mode the old pairing, keyed by the original BibTag, is deleted before the
-        ' insert, so a changed tag replaces the link rather than adding a second one.
+        ' In edit mode the old pairing, keyed by the original link type and BibTag, is deleted
+        ' before the insert, so a changed tag replaces the link rather than adding a second one.
         If Flag = "edit" Then
+            If strLnkTypeId <> AuthLinkID OrElse txtBibTag.Text <> BibTag Then
+                Select Case ManageType
+                    Case "bib"
+                        strSQL = "select * from LIB_AUTHLINKTYPEBIB"
+                        strSQL &= " where BIBTAG = '" & SqlText(txtBibTag.Text) & "'"
+                        strSQL &= " and LNKTYPEID = '" & SqlText(strLnkTypeId) & "'"
+                    Case "article"
+                        strSQL = "select * from LIB_AUTHLINKTYPEJN"
+                        strSQL &= " where JNTAG = '" & SqlText(txtBibTag.Text) & "'"
+                        strSQL &= " and LNKTYPEID = '" & SqlText(strLnkTypeId) & "'"
+                End Select
+                Dim obj_D As New DbExecute
+                dt = obj_D.GetRows(strSQL)
+                If dt.Rows.Count > 0 Then
+                    MessageBox.Show(getMessage("รายการเชื่อมโยงซ้ำ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    Exit Sub
+                End If
+            End If
             Select Case ManageType
                 Case "bib"
                     strSQL = "delete from LIB_AUTHLINKTYPEBIB"
-                    strSQL &= " where LNKTYPEID = '" & SqlText(strLnkTypeId) & "'"
+                    strSQL &= " where LNKTYPEID = '" & SqlText(AuthLinkID) & "'"
                     strSQL &= " and bibtag = '" & SqlText(BibTag) & "' "
                 Case "article"
                     strSQL = "delete from LIB_AUTHLINKTYPEJN"
-                    strSQL &= " where LNKTYPEID = '" & SqlText(strLnkTypeId) & "'"
+                    strSQL &= " where LNKTYPEID = '" & SqlText(AuthLinkID) & "'"
                     strSQL &= " and jntag = '" & SqlText(BibTag) & "' "
             End Select
             Dim obj_E As New DbExecute
@@ -219,8 +239,23 @@ Public Class AuthFrmManageLinkBib
 
             Dim obj_I As New DbExecute
             obj_I.Execute(strSQL)
+            If obj_I.GetError <> "" Then Throw New Exception(obj_I.GetError)
         Catch ex As Exception
-
+            ' In edit mode the old link, deleted above, is put back.
+            If Flag = "edit" Then
+                Select Case ManageType
+                    Case "bib"
+                        strSQL = "insert into LIB_AUTHLINKTYPEBIB(LNKTYPEID, BIBTAG)"
+                        strSQL &= " values('" & SqlText(AuthLinkID) & "', '" & SqlText(BibTag) & "')"
+                    Case "article"
+                        strSQL = "insert into LIB_AUTHLINKTYPEJN(LNKTYPEID, JNTAG)"
+                        strSQL &= " values('" & SqlText(AuthLinkID) & "', '" & SqlText(BibTag) & "')"
+                End Select
+                Dim obj_R As New DbExecute
+                obj_R.Execute(strSQL)
+            End If
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End Try
         ReturnLinkBib = True
         ' Setting DialogResult closes a modally shown dialog. Callers can then read ReturnStatus.
