@@ -344,6 +344,26 @@ Partial Public Class PolicyJobTests
         form.Close()
     End Sub
 
+    <Fact>
+    Public Sub M18_ALoweredAllocationGoesBackToTheParent()
+        Dim k = LentTheYearBefore()
+        Dim form As New PolicyManagement.FrmBudgetManagement(k("year"), k("budget"), "0")
+        form.Show()
+        Dim tree = Session.Find(Of TreeView)(form, "trvBudget")
+        tree.SelectedNode = Nodes(tree).First(Function(n) CStr(n.Tag) = k("SCI"))
+        ' Science goes from 30,000 to 25,000: the amount is left without a warning and saved.
+        Dim lower = Sub(d As PolicyManagement.DlgBudgetDetail)
+                        Session.Find(Of TextBox)(d, "txtAmount").Text = "25000"
+                        Session.Raise(d, "txtAmount_Leave", Nothing, EventArgs.Empty)
+                    End Sub
+        Assert.Equal({"บันทึกข้อมูลเรียบร้อย"}, InDialog(Of PolicyManagement.DlgBudgetDetail)(BudgetMenu(form, "msDetail"), lower))
+        Dim unit = Function(c As String, u As String) Val(Scalar("select " & c & " from lib_acqunitpolicy where upid = :u", New SQLParam(":u", k(u))))
+        Assert.Equal({25000.0, 105000.0}, {unit("amount", "SCI"), unit("balance", "LIB")})
+        ' The unit's row of the move names the parent that takes the 5,000 back.
+        Assert.EndsWith("(LIB)", Scalar("select note from lib_acqtransaction where upid = :u and tstypeid = 25", New SQLParam(":u", k("SCI"))))
+        form.Close()
+    End Sub
+
     <Theory>
     <InlineData(GetType(PolicyManagement.DlgCopyBudgetStruct))>
     <InlineData(GetType(PolicyManagement.DlgCopyBudgetStruct2))>
