@@ -53,8 +53,9 @@ Public Class DlgCopyBudgetStruct2
 
     'View Structure
     Private Sub btnViewStruct_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnViewStruct.Click
-        Dim dlgViewSourceStruct As New DlgBudgetStruct(txtSourceYear.Text, _sourceBudgetid, _sourceStatus)
-        dlgViewSourceStruct.ShowDialog()
+        Using dlgViewSourceStruct As New DlgBudgetStruct(txtSourceYear.Text, _sourceBudgetid, _sourceStatus)
+            dlgViewSourceStruct.ShowDialog()
+        End Using
     End Sub
 
     'Cancel
@@ -87,7 +88,7 @@ Public Class DlgCopyBudgetStruct2
                     objType.Execute(strSQL, New SQLParam(":budgetid", _targetBudgetid, OracleDbType.Varchar2, 100))
                 End If
             Else
-                Dim dlgBD As New DlgBorrowingDetail(_sourceBudgetid)
+                Using dlgBD As New DlgBorrowingDetail(_sourceBudgetid)
                 If dlgBD.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     'Start copy budget structure
                     strSQL = "SELECT U.UNITID " & _
@@ -103,6 +104,7 @@ Public Class DlgCopyBudgetStruct2
                 Else
                     Exit Sub
                 End If
+                End Using
             End If
             ' Reached only when the copy ran. Closing the borrowing dialog without OK leaves this
             ' dialog open.
