@@ -79,6 +79,8 @@ Public Class DlgCopyBudgetStruct
                         strSQL = "UPDATE LIB_ACQBUDGET SET COPYFLAG=1 WHERE BUDGETID=" & Long.Parse(_targetBudgetid).ToString() & ""
                         dbExe.Execute(strSQL)
                     End If
+                Else
+                    Exit Sub
                 End If
                 End Using
             End If
