@@ -429,22 +429,21 @@ Public Class FrmAddBudget
 
 
                         strSQL &= ")"
+                        strSQL &= " RETURNING UNITID INTO :UNITID"
                         Comm.CommandText = strSQL
                         Comm.Parameters.Add("UNITNAMETHAI", Me.txtNameTH.Text)
                         Comm.Parameters.Add("UNITNAMEENG", Me.txtNameENG.Text)
                         Comm.Parameters.Add("UNITCODE", Me.txtCode.Text)
+                        Dim newUnitID As Oracle.ManagedDataAccess.Client.OracleParameter = Comm.Parameters.Add("UNITID", Oracle.ManagedDataAccess.Client.OracleDbType.Int32, ParameterDirection.Output)
                         Comm.ExecuteNonQuery()
                         Comm.Parameters.Clear()
 
-                        ' This MAX read runs on the same connection and transaction, so the unit
-                        ' just inserted is already visible. Its ID becomes the UNITID of the
+                        ' The insert returns the new unit's ID, which becomes the UNITID of the
                         ' policy row below. The policy and history rows belong to the parent's
                         ' budget.
                         MaxBudgetID = sMainBudgetID
 
-                        strSQL = "select max(unitid) from lib_acqunit"
-                        Comm.CommandText = strSQL
-                        _maxUnitID = Comm.ExecuteScalar
+                        _maxUnitID = newUnitID.Value.ToString
                         strSQL = "UPDATE LIB_ACQBUDGET SET"
                         strSQL &= " BALANCE=:BALANCE"
                         strSQL &= " ,LASTUPDATE='" & lastupdate & "'"
@@ -458,7 +457,7 @@ Public Class FrmAddBudget
                         Comm.Parameters.Clear()
 
 
-                        ' BUDGETID and UNITID come from the MAX reads above, PARENTUP is the
+                        ' BUDGETID and UNITID come from the lines above, PARENTUP is the
                         ' parent's UPID, and ROOTPARENT is the selected location. BALANCE and
                         ' BALANCETEMP both start at the amount.
                         strSQL = "INSERT INTO LIB_ACQUNITPOLICY(BUDGETID, UNITID, USERID, AMOUNT,BALANCE,BALANCETEMP, STATUS,LENDFLAG,TRANSFERFLAG,PARENTUP,officerid,ROOTPARENT)"
@@ -478,17 +477,17 @@ Public Class FrmAddBudget
                         ' and the save rolls back.
                         strSQL &= "," & Me.cmbLocation.SelectedValue.ToString
                         strSQL &= ")"
+                        strSQL &= " RETURNING UPID INTO :UPID"
                         Comm.CommandText = strSQL
                         Comm.Parameters.Add("AMOUNT", CDec(amount))
                         Comm.Parameters.Add("BALANCE", CDec(balance))
                         Comm.Parameters.Add("BALANCETEMP", CDec(unitbalance))
+                        Dim newUPID As Oracle.ManagedDataAccess.Client.OracleParameter = Comm.Parameters.Add("UPID", Oracle.ManagedDataAccess.Client.OracleDbType.Int32, ParameterDirection.Output)
                         Comm.ExecuteNonQuery()
                         Comm.Parameters.Clear()
-                        ' The new policy row's UPID is read the same way and identifies the child
-                        ' side in the second transaction record.
-                        strSQL = "SELECT MAX(UPID) FROM LIB_ACQUNITPOLICY"
-                        Comm.CommandText = strSQL
-                        _maxUPID = Comm.ExecuteScalar
+                        ' The new policy row's UPID is returned the same way and identifies the
+                        ' child side in the second transaction record.
+                        _maxUPID = newUPID.Value.ToString
                         strSQL = "INSERT INTO LIB_ACQBUDGETHISTORY (BDGACTID, BUDGETID, OFFICERID, ACTDATE, ACTTIME)"
                         strSQL &= " VALUES("
                         strSQL &= "4"
