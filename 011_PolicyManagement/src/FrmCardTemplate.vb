@@ -418,8 +418,8 @@ Public Class FrmCardTemplate
                 Dim x As Integer = บัตรสมาชิก.PointToClient(Control.MousePosition).X - ctrl.Location.X
                 Dim y As Integer = บัตรสมาชิก.PointToClient(Control.MousePosition).Y - ctrl.Location.Y
 
-                Dim width As Integer = บัตรสมาชิก.ClientSize.Width - (ctrl.Width - x)
-                Dim height As Integer = บัตรสมาชิก.ClientSize.Height - (ctrl.Height - y)
+                Dim width As Integer = บัตรสมาชิก.ClientSize.Width - ctrl.Width
+                Dim height As Integer = บัตรสมาชิก.ClientSize.Height - ctrl.Height
 
                 Cursor.Clip = บัตรสมาชิก.RectangleToScreen(New Rectangle(x, y, width, height))
 
