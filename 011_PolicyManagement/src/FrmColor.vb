@@ -618,6 +618,7 @@ Public NotInheritable Class FrmColor
 #Region "SECTION"
     'หมู่ย่อย
     Private Sub dgvSection_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvSection.CellClick
+        If e.RowIndex < 0 Then Exit Sub
         Dim ci As Integer = e.ColumnIndex
         If ci = dgvSection.Columns(ColSColor.Name).Index Then
             dlgColor.Color = dgvSection.Rows(e.RowIndex).Cells(e.ColumnIndex).Style.BackColor
