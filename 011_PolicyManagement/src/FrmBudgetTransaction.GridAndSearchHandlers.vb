@@ -320,7 +320,7 @@ Partial Public Class FrmBudgetTransaction
 
                 End If
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End Try
             Cursor = Cursors.Default
         End If
