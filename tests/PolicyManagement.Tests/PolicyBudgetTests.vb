@@ -394,4 +394,41 @@ Partial Public Class PolicyJobTests
         Assert.InRange(status.Left + status.PreferredWidth, 0, status.Parent.ClientSize.Width)
         form.Close()
     End Sub
+
+    <Fact>
+    Public Sub M18_ANewBudgetSavedTwiceIsStoredOnce()
+        Dim budget As New PolicyManagement.FrmBudgetMainConfig(PolicyManagement.OpenMode.New_Record)
+        budget.Show()
+        Dim year = Session.Find(Of TextBox)(budget, "txtYear").Text
+        For i = 1 To 2
+            Session.Answering("OK", Sub() Session.Find(Of Button)(budget, "btnSave").PerformClick())
+        Next
+        budget.Close()
+        Assert.Equal("1", Scalar("select count(*) from lib_acqbudget where year=:y", New SQLParam(":y", year)))
+    End Sub
+
+    <Fact>
+    Public Sub M18_AUnitDeletedFromTheMainBudgetTakesItsSubUnitsEachWithItsOwnAmount()
+        Dim k = LentTheYearBefore()
+        db.Execute("update lib_acqbudget set lasttransacdate = '25710930' where budgetid = :b", New SQLParam(":b", k("budget")))
+        Dim config As New PolicyManagement.FrmBudgetMainConfig(PolicyManagement.OpenMode.Edit_Record, k("budget"))
+        config.Show()
+        Dim grid = Session.Find(Of DataGridView)(config, "dgvMainBudget")
+        grid.CurrentCell = grid.Rows(0).Cells("coldel")
+        Session.Answering("Yes", Sub() Session.Raise(config, "dgvMainBudget_CellContentClick", grid, New DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, 0)))
+        config.Close()
+        ' The central library and its two faculties are deleted; each one's ledger loses its own amount (type 25).
+        Dim deleted = Function(unit As String) Scalar("select status from lib_acqunitpolicy where upid = :u", New SQLParam(":u", k(unit))) & " " &
+                          Val(Scalar("select sum(realamount) from lib_acqtransaction where upid = :u and tstypeid = 25", New SQLParam(":u", k(unit))))
+        Assert.Equal({"2 -100000", "2 -30000", "2 -20000"}, {deleted("LIB"), deleted("SCI"), deleted("ART")})
+    End Sub
+
+    <Fact>
+    Public Sub M18_ASourceOpenedToEditKeepsItsSourceAndName()
+        Dim source As New PolicyManagement.FrmBudgetResourceDialog("edit", "เงินรายได้", "1,000.00", "", "", "2", "")
+        source.Show()
+        Assert.Empty(Session.Answering("OK", Sub() Session.Find(Of Button)(source, "btnSave").PerformClick()))
+        Assert.Equal({"2", "เงินรายได้", "OK"}, {source._BGID, source._Name, source.DialogResult.ToString})
+        source.Close()
+    End Sub
 End Class
