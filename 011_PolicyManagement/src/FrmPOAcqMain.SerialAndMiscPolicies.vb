@@ -326,7 +326,8 @@ Partial Public Class FrmPOAcqMain
                     Dim dbExec As New Database.DbExecute
                     strSQL = "delete from lib_acqepossuggest"
                     strSQL &= " where positionid in (" & dgvESuggest.CurrentRow.Cells("Colepositionid").Value.ToString & ")"
-                    dbExec.Execute(strSQL)
+                    strSQL &= " and locationid= :locationid"
+                    dbExec.Execute(strSQL, New Database.SQLParam(":locationid", Library.LibConfig.LocationID))
                     If dbExec.GetError = "" Then
                         MessageBox.Show(getMessage("บันทึกข้อมูลเรียบร้อย"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Load_ESuggestPosition()

@@ -309,7 +309,8 @@ Partial Public Class FrmPOAcqMain
                     Dim db = New DbExecute
                     strSQL = "delete from lib_acqpossuggest"
                     strSQL &= " where positionid in (" & dgvSelectedSugPosition.CurrentRow.Cells("Colpositionid").Value.ToString & ")"
-                    db.Execute(strSQL)
+                    strSQL &= " and locationid= :locationid"
+                    db.Execute(strSQL, New SQLParam(":locationid", Library.LibConfig.LocationID, OracleDbType.Varchar2, 100))
                     If db.GetError = "" Then
                         MessageBox.Show(getMessage("บันทึกข้อมูลเรียบร้อย"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Load_PTPosition()
