@@ -183,7 +183,7 @@ Partial Public Class FrmPOAcqMain
             MessageBox.Show(getMessage("กรุณาระบุวงเงินการจัดซื้อกรณีเร่งด่วน (เบิกเงินสด)มากกว่า 0"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             txtACQCashNormal.Select()
 
-        ElseIf CDbl(txtACQCashMaxLimit.Text) <= 0 Then
+        ElseIf Not IsNumeric(txtACQCashMaxLimit.Text) OrElse CDbl(txtACQCashMaxLimit.Text) <= 0 Then
             MessageBox.Show(getMessage("กรุณาระบุวงเงินสุงสุดที่สามารถยืมได้ต่อครั้งมากกว่า 0"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             txtACQCashMaxLimit.Select()
 
@@ -212,7 +212,7 @@ Partial Public Class FrmPOAcqMain
         txtACQCashNormal.Text = CDbl(txtACQCashNormal.Text).ToString("#,##0.00")
     End Sub
     Private Sub txtACQCashMaxLimit_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtACQCashMaxLimit.Leave
-        If txtACQCashMaxLimit.Text.Trim = "" Then
+        If txtACQCashMaxLimit.Text.Trim = "" OrElse Not IsNumeric(txtACQCashMaxLimit.Text) Then
             Return
         End If
         ' This works the same way as the normal-limit box. An empty box stays empty for the save
@@ -351,11 +351,11 @@ Partial Public Class FrmPOAcqMain
             MessageBox.Show(getMessage("กรุณาระบุวงเงินการสั่งซื้อทรัพยากรในแต่ละครั้ง"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             txtOrder.Select()
 
-        ElseIf CDbl(txtApprove.Text) <= 0 Then
+        ElseIf Not IsNumeric(txtApprove.Text) OrElse CDbl(txtApprove.Text) <= 0 Then
             MessageBox.Show(getMessage("กรุณาระบุวงเงินการขออนุมัติสั่งซื้อทรัพยากรในแต่ละครั้งมากกว่า 0"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             txtApprove.Select()
 
-        ElseIf CDbl(txtOrder.Text) <= 0 Then
+        ElseIf Not IsNumeric(txtOrder.Text) OrElse CDbl(txtOrder.Text) <= 0 Then
             MessageBox.Show(getMessage("กรุณาระบุวงเงินการสั่งซื้อทรัพยากรในแต่ละครั้งมากกว่า 0"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             txtOrder.Select()
 
