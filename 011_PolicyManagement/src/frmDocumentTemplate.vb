@@ -43,7 +43,7 @@ Public Class FrmDocumentTemplate
         Dim myImageStream As MemoryStream
         Try
 
-            If url.ToLower.StartsWith("http://") = False Then
+            If url.ToLower.StartsWith("http://") = False AndAlso url.ToLower.StartsWith("https://") = False Then
                 url = "http://" & url
             End If
             myWebClient = New WebClient()
@@ -125,7 +125,7 @@ Public Class FrmDocumentTemplate
         Dim myImageStream As MemoryStream
         Try
 
-            If url.ToLower.StartsWith("http://") = False Then
+            If url.ToLower.StartsWith("http://") = False AndAlso url.ToLower.StartsWith("https://") = False Then
                 url = "http://" & url
             End If
             myWebClient = New WebClient()
