@@ -435,7 +435,7 @@ Partial Public Class FrmPOAcqMain : Inherits BelsaVik._inheritForm : Implements 
     End Sub
 
     Private Sub txtApprove_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtApprove.Leave
-        If Me.txtApprove.Text.Trim = "" Then
+        If Me.txtApprove.Text.Trim = "" OrElse Not IsNumeric(Me.txtApprove.Text) Then
             Exit Sub
         End If
 
@@ -445,7 +445,7 @@ Partial Public Class FrmPOAcqMain : Inherits BelsaVik._inheritForm : Implements 
     End Sub
 
     Private Sub txtOrder_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtOrder.Leave
-        If Me.txtOrder.Text.Trim = "" Then
+        If Me.txtOrder.Text.Trim = "" OrElse Not IsNumeric(Me.txtOrder.Text) Then
             Exit Sub
         End If
 
