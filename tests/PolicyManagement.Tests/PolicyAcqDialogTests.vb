@@ -1,7 +1,24 @@
 Imports BelsaVik.Database
 
-''' <summary>The dialogs of the acquisition policy (M17) and its budget sources (M18).</summary>
+''' <summary>The dialogs of officers (M02), the acquisition policy (M17) and its budget sources (M18).</summary>
 Partial Public Class PolicyJobTests
+
+    <Fact>
+    Public Sub M02_PasswordBoxesOfSpacesLeaveTheOfficersPassword()
+        Dim id = Scalar("select officerid from lib_ptofficer where username='admin'")
+        Dim kept = Scalar("select password from lib_ptofficer where officerid=:id", New SQLParam(":id", id))
+        Dim officer As New PolicyManagement.FrmOfficer(id)
+        officer.Show()
+        Session.Find(Of TextBox)(officer, "txtPassword").Text = "  "
+        Session.Find(Of TextBox)(officer, "txtconfirmPassword").Text = "  "
+        ' The group and status as stored, the first of each list.
+        Session.Find(Of ComboBox)(officer, "cboOfficerGroup").SelectedIndex = 0
+        Session.Find(Of ComboBox)(officer, "cboStatus").SelectedIndex = 0
+        Session.Answering("OK", Sub() Session.Find(Of Button)(officer, "btnSave").PerformClick())
+        Assert.Equal(DialogResult.OK, officer.DialogResult)
+        Assert.Equal(kept, Scalar("select password from lib_ptofficer where officerid=:id", New SQLParam(":id", id)))
+        officer.Close()
+    End Sub
 
     <Fact>
     Public Sub M18_ABudgetSourcesEnglishNameChangesAlone()
