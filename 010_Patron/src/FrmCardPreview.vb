@@ -524,6 +524,7 @@ Public Class FrmCardPreview
                 Me.Cursor = Cursors.Default
             Case Windows.Forms.DialogResult.Retry
         End Select
+        frmPTSearch.Dispose()
     End Sub
 
 End Class

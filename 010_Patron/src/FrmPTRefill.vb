@@ -149,6 +149,7 @@ Public Class FrmPTRefill
     Private Sub lnkSearchPatron_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkSearchPatron.LinkClicked
         Dim frm As New FrmPTSearch
         If frm.ShowDialog() = DialogResult.OK AndAlso frm.sUserID <> "" Then LoadUser(frm.sUserID)
+        frm.Dispose()
     End Sub
 
     Private Sub txtAmount_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtAmount.KeyPress
