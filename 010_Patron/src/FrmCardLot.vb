@@ -399,8 +399,8 @@ Public Class FrmCardLot
             drCard("MemberID") = carddt.Rows(0)("barcode").ToString()
             drCard("expiredate") = pDetail.Controls("expiredate").Text & " " & carddt.Rows(0)("expiredate").ToString()
 
-            ' The built-in user image is used when picpath is empty or has no dot. A failed FTP
-            ' download throws out of loadMember, to the catch of DisplayCard or PrintCardLot.
+            ' The built-in user image is used when picpath is empty or has no dot, and after a
+            ' failed FTP download.
             Dim pImage As Image = My.Resources.User   'Default image
             If carddt.Rows(0)("picpath").ToString <> "" AndAlso carddt.Rows(0)("picpath").ToString.IndexOf(".") > -1 Then
                 Dim request As System.Net.WebClient = New System.Net.WebClient()
@@ -655,8 +655,12 @@ Public Class FrmCardLot
         If dt2.Rows(0)("picpath").ToString <> "" AndAlso dt2.Rows(0)("picpath").ToString.IndexOf(".") > -1 Then
             Dim request As System.Net.WebClient = New System.Net.WebClient()
             request.Credentials = New System.Net.NetworkCredential(PtMod.picUser, PtMod.picPass)
-            Dim response As Stream = New MemoryStream(request.DownloadData(PtMod.picPath & "/" & dt2.Rows(0)("picpath").ToString))
-            pImage = Image.FromStream(response)
+            Try
+                Dim response As Stream = New MemoryStream(request.DownloadData(PtMod.picPath & "/" & dt2.Rows(0)("picpath").ToString))
+                pImage = Image.FromStream(response)
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            End Try
             request.Dispose()
         End If
         drCard("Photo") = StringConverter.getByteFromImage(pImage)
