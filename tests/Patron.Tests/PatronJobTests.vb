@@ -375,6 +375,33 @@ Public Class PatronJobTests
     End Sub
 
     <Fact>
+    Public Sub ACardWhosePhotoIsMissingOnTheServerShowsTheDefaultPhoto()
+        db.Execute("update lib_ptmember set picpath = 'missing.jpg' where memberid = 1003")
+        Dim preview = Session.OpenFromMenu(menu, "mnuPTCard")
+        Session.Find(Of TextBox)(preview, "txtSearch").Text = "P1003"
+        Session.Answering("OK", Sub() Session.Raise(preview, "txtSearch_KeyDown", Nothing, New KeyEventArgs(Keys.Enter)))
+        Dim card = CType(Session.Find(Of Microsoft.Reporting.WinForms.ReportViewer)(preview, "ReportViewer1").LocalReport.DataSources("DataSet1").Value, DataTable)
+        Assert.Equal("P1003", card.Rows(0)("MemberID"))
+        preview.Close()
+        Dim form = Session.OpenFromMenu(menu, "mnuPTCardLot")
+        Session.Find(Of RadioButton)(form, "rbtPatronCode").Checked = True
+        Session.Find(Of TextBox)(form, "txtstart").Text = "P1003"
+        Session.Find(Of TextBox)(form, "txtend").Text = "P1003"
+        Dim grid = Session.Find(Of DataGridView)(form, "dgvPatron")
+        Session.Answering("OK", Sub()
+                                    Session.Raise(form, "btnLoadPatroncode_Click", Nothing, EventArgs.Empty)
+                                    Session.WaitFor(Function() grid.Rows(0).Cells("colimage").Value IsNot Nothing)
+                                End Sub)
+        card = CType(Session.Find(Of Microsoft.Reporting.WinForms.ReportViewer)(form, "ReportViewer1").LocalReport.DataSources("DataSet1").Value, DataTable)
+        Assert.Equal("P1003", card.Rows(0)("MemberID"))
+        Session.Find(Of CheckBox)(form, "chkAll").Checked = True
+        Session.Answering("OK", Sub() Session.Raise(form, "tscviewlot_Click", Nothing, EventArgs.Empty))
+        Assert.Equal(1, Session.Find(Of FlowLayoutPanel)(form, "FlowLayoutPanel1").Controls.OfType(Of PictureBox).Count)
+        form.Close()
+        db.Execute("update lib_ptmember set picpath = 'default.jpg' where memberid = 1003")
+    End Sub
+
+    <Fact>
     Public Sub AnOfficersPersonIsAddedForThePolicyScreens()
         ' PolicyManagement's officer screen creates this form with the member id it has, empty for a new person.
         Dim idCard As String = "11" & Date.Now.Ticks.ToString.Substring(7)
