@@ -154,6 +154,21 @@ Public Class PatronJobTests
     End Sub
 
     <Fact>
+    Public Sub ACodeThatFindsNoPatronLocksNotThePatronShownBefore()
+        Dim form = Session.OpenFromMenu(menu, "mnuPTLock")
+        Session.Find(Of TextBox)(form, "txtUserCode").Text = "P1002"
+        Session.Raise(form, "txtUserCode_KeyDown", Nothing, New KeyEventArgs(Keys.Enter))
+        Session.Find(Of TextBox)(form, "txtUserCode").Text = "P9999"
+        Session.Raise(form, "txtUserCode_KeyDown", Nothing, New KeyEventArgs(Keys.Enter))
+        Session.Find(Of RadioButton)(form, "chkLock").Checked = True
+        Session.Find(Of BelsaVik.WaterMarkTextBox)(form, "WMTReason").Text = "ค้างส่งหนังสือ"
+        Dim said = Session.Answering("Yes", Sub() Session.Raise(form, "btnSave_Click", Nothing, EventArgs.Empty))
+        Assert.Contains("โปรดระบุข้อมูลสมาชิก", said)
+        Assert.Equal("0", Scalar("select locked from lib_ptuser where userid = 1002"))
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub RenewingOnePatronSetsTheNewExpiryAndStatus()
         db.Execute("update lib_ptuser set userstatus = 2, expiredate = '25611214' where userid = 1003")
         ' Circulation opens the renewal of one patron through ItfPatronRenew.
