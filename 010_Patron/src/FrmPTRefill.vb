@@ -133,6 +133,11 @@ Public Class FrmPTRefill
         Dim uid As String = PTUser.getUserid(PtMod.cleanStr(txtUserCode.Text))
         If uid = "" Then
             MessageBox.Show(getMessage("ไม่พบข้อมูลสมาชิก"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            userid = ""
+            txtName.Text = ""
+            txtType.Text = ""
+            lblCurrentDeposit.Text = ""
+            LoadHistory()
         Else
             LoadUser(uid)
         End If
