@@ -436,6 +436,13 @@ Partial Public Class FrmPTRenew
                 userid = PTUser.getUserid(PtMod.cleanStr(txtUserCode.Text))
                 If userid <> "" Then
                     LoadUser()
+                Else
+                    ' A code that finds no patron lets the patron shown before go, so that
+                    ' the renewal does not fall on him.
+                    Me.user = New PTUser
+                    Me.txtUser.Text = ""
+                    Me.txtuserType.Text = ""
+                    Me.txtexpiredate.Text = "--/--/--"
                 End If
             End If
         End If

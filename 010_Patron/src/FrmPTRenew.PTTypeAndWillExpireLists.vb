@@ -188,6 +188,7 @@ Partial Public Class FrmPTRenew
             Case DialogResult.Retry
                 MessageBox.Show(getMessage("ลองใหม่อีกครั้ง") & lblUsercode.Text, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Select
+        frm.Dispose()
     End Sub
     Private Sub ShowUserWillExpiredPage(ByVal page As Integer)
         pageNo = page
