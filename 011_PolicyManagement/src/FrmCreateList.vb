@@ -99,6 +99,8 @@ Public Class FrmCreateList
 
     Private Sub tscType_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles tscType.SelectedIndexChanged
         getCrlField(tscType.ComboBox.SelectedValue.ToString)
+        ' Reloading clears and re-adds every row as visible, so the status filter must be
+        ' applied again after it.
         tscStatus_SelectedIndexChanged(Nothing, EventArgs.Empty)
     End Sub
 #End Region
@@ -117,9 +119,6 @@ Public Class FrmCreateList
         Dim frm As New FrmCrlConfig(CStr(dgvCreateList.Rows(e.RowIndex).Cells("ColFieldID").Value))
         If frm.ShowDialog = DialogResult.OK Then
             tscType_SelectedIndexChanged(Nothing, EventArgs.Empty)
-            ' Reloading clears and re-adds every row as visible, so the status filter must be
-            ' applied again after it.
-            tscStatus_SelectedIndexChanged(Nothing, EventArgs.Empty)
         End If
     End Sub
 #End Region
