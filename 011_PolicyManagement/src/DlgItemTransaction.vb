@@ -454,8 +454,7 @@ Public Class DlgItemTransaction
         Select Case e.KeyCode
             Case Keys.Return
                 Me.Cursor = Cursors.WaitCursor
-                QueryItem(cmblocation.SelectedValue.ToString, If(cmbSearchStatus.SelectedValue, "9999").ToString, cmbSearchType.SelectedIndex, txtSearch.Text)
-                Load_itemTransaction(0)
+                btnSearch_Click(Nothing, EventArgs.Empty)
                 Me.Cursor = Cursors.Default
         End Select
     End Sub
