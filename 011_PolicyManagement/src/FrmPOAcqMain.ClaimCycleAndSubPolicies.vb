@@ -65,14 +65,20 @@ Partial Public Class FrmPOAcqMain : Inherits BelsaVik._inheritForm : Implements 
         ' The 'book' row is deleted before the insert, so at most one claim period of this type is
         ' stored, always with claimid 1. If the delete fails, nothing is inserted and the function
         ' returns its default False.
+        Dim claimValue As String = ""
+        Try
+            claimValue = CLng(txtClaimPeriod.Text).ToString
+        Catch ex As Exception
+            Return False
+        End Try
         If Del_Claim() Then
 
             Try
                 strSQL = _
                     "insert into lib_acqclaimpolicy(claimid,claimperiod,claimtype) values("
-                ' CLng throws on text that is not a whole number. The exception is caught and the
-                ' function returns False.
-                strSQL &= "1," & CLng(txtClaimPeriod.Text).ToString & ",'book'"
+                ' claimValue was converted by CLng before the delete, so text that is not a whole
+                ' number returns False with the stored row kept.
+                strSQL &= "1," & claimValue & ",'book'"
                 strSQL &= ")"
 
                 Dim db_sql As New DbExecute
@@ -311,6 +317,7 @@ Partial Public Class FrmPOAcqMain : Inherits BelsaVik._inheritForm : Implements 
                 ' is inserted in grid order.
                 Dim del_db As New DbExecute
                 del_db.Execute(strSQL)
+                If del_db.GetError <> "" Then Throw New Exception(del_db.GetError)
 
                 For Each grow As DataGridViewRow In dtgvSugg.Rows
                     strSQL = "insert into lib_acqsuggestioncycle(startdate,enddate,cycdesc)"
@@ -322,6 +329,7 @@ Partial Public Class FrmPOAcqMain : Inherits BelsaVik._inheritForm : Implements 
                     strSQL &= ",'" & grow.Cells("Coldescription").Value.ToString.Replace("'", "''") & "'"
                     strSQL &= ")"
                     del_db.Execute(strSQL)
+                    If del_db.GetError <> "" Then Throw New Exception(del_db.GetError)
 
                 Next
 
