@@ -31,13 +31,19 @@ Partial Public Class FrmPOAcqMain
     ''' caught, the result stays at the Boolean default of False.
     ''' </summary>
     Private Function Insert_SerialExtend() As Boolean
+        Dim period As Long
+        Try
+            period = CLng(txtSerialExtend.Text)
+        Catch ex As Exception
+            Return False
+        End Try
         If Del_SerialExtend() = True Then
             Try
                 Dim objDbExecute As New Database.DbExecute
                 strSQL = "insert into lib_acqclaimpolicy(claimid,claimperiod,claimtype) values("
                 ' CLng throws on empty text, which is why the caller rejects an empty box first.
                 ' The KeyPress filter keeps typed input to digits.
-                strSQL &= "3," & CLng(txtSerialExtend.Text) & ",'extend'"
+                strSQL &= "3," & period & ",'extend'"
                 strSQL &= ")"
                 objDbExecute.Execute(strSQL)
                 If objDbExecute.GetError = "" Then
@@ -183,6 +189,10 @@ Partial Public Class FrmPOAcqMain
 
                 Dim objDbExecute As New Database.DbExecute
                 objDbExecute.Execute(strSQL)
+                If objDbExecute.GetError <> "" Then
+                    MessageBox.Show("ไม่สามารถบันทึกข้อมูลได้", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    Exit Sub
+                End If
             Next
             MessageBox.Show("บันทึกข้อมูลเรียบร้อย", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
@@ -374,11 +384,17 @@ Partial Public Class FrmPOAcqMain
     ''' 'edatabase'. A failed delete returns False without trying the insert.
     ''' </summary>
     Private Function Insert_WarningEDB() As Boolean
+        Dim period As Long
+        Try
+            period = CLng(txtWarningEDB.Text)
+        Catch ex As Exception
+            Return False
+        End Try
         If Del_WarningEDB() = True Then
             Try
                 Dim objDbExecute As New Database.DbExecute
                 strSQL = "insert into lib_acqclaimpolicy(claimid,claimperiod,claimtype) values("
-                strSQL &= "4," & CLng(txtWarningEDB.Text) & ",'edatabase'"
+                strSQL &= "4," & period & ",'edatabase'"
                 strSQL &= ")"
                 objDbExecute.Execute(strSQL)
                 If objDbExecute.GetError = "" Then
@@ -501,6 +517,7 @@ Partial Public Class FrmPOAcqMain
     End Sub
 
     Private Sub dgvCause_DoubleClick(sender As Object, e As System.EventArgs) Handles dgvCause.DoubleClick
+        If dgvCause.CurrentRow Is Nothing Then Return
         Me.Cursor = Cursors.WaitCursor
         ' Opens the cause read-only; nothing is reloaded afterwards.
         Dim frmCause As New FrmPOAcqNotAcq(OpenMode.View_Record, dgvCause.CurrentRow.Cells("Colcauseid").Value.ToString, dgvCause.CurrentRow.Cells("Colcausethai").Value.ToString, dgvCause.CurrentRow.Cells("Colcauseeng").Value.ToString)
