@@ -73,7 +73,7 @@ Public Class FrmPOAcqNotAcq
                 Return False
             End If
         Catch ex As Exception
-            Return False
+            Throw
         End Try
 
     End Function
@@ -150,7 +150,14 @@ Public Class FrmPOAcqNotAcq
             Select Case Me.myMode
 
                 Case OpenMode.New_Record
-                    If Me.CheckRepeat Then
+                    Dim isUnique As Boolean
+                    Try
+                        isUnique = Me.CheckRepeat
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        Return
+                    End Try
+                    If isUnique Then
                         If Me.Insert_Reason Then
                             MessageBox.Show(getMessage("บันทึกข้อมูลเรียบร้อย"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                             Me.DialogResult = Windows.Forms.DialogResult.OK
