@@ -330,6 +330,7 @@ Public Class FrmPOCirAddBlock
             If mergeBlock() Then Me.DialogResult = Windows.Forms.DialogResult.OK
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             Me.Cursor = Cursors.Default
         End Try
