@@ -299,7 +299,8 @@ Public Class FrmPOCirAddFineRate
     ''' the current row.
     ''' </summary>
     Private Sub dgvLocation_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvLocation.Click
-        If dgvLocation.RowCount > 0 Then
+        Dim pt As System.Drawing.Point = dgvLocation.PointToClient(Control.MousePosition)
+        If dgvLocation.RowCount > 0 AndAlso dgvLocation.HitTest(pt.X, pt.Y).RowIndex >= 0 Then
             If CType(dgvLocation.CurrentRow.Cells("ColCheck1").Value, Boolean) = True Then
                 dgvLocation.CurrentRow.Cells("ColCheck1").Value = False
             Else
