@@ -330,7 +330,8 @@ Public Class FrmPOCirAddItemclassFineType
             End If
 
         Catch ex As Exception
-
+            Cursor = Cursors.Default
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             System.Windows.Forms.Cursor.Current = Cursors.Default
             Cursor = Cursors.Default
