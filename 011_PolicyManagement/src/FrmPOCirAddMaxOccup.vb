@@ -405,10 +405,10 @@ Public Class FrmPOCirAddMaxOccup
 
     Private Sub txtAmount_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles MAXOCCUP.KeyPress
         Dim j As Integer = Asc(e.KeyChar)
-        ' Only control keys (0–31, 127), comma (44), period (46) and digits (48–57) are accepted.
-        ' The text is saved as typed, so a comma or period reaches the database unchanged.
+        ' Only control keys (0–31, 127) and digits (48–57) are accepted.
+        ' The text is saved as typed.
         Select Case j
-            Case 0 To 31, 44, 46, 48 To 57, 127
+            Case 0 To 31, 48 To 57, 127
                 'ยอมรับค่า
             Case Else
                 e.Handled = True
