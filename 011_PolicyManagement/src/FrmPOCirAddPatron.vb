@@ -394,6 +394,7 @@ Public Class FrmPOCirAddPatron
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             Me.Cursor = Cursors.Default
             Application.DoEvents()
