@@ -545,7 +545,7 @@ Partial Class FrmPOCirDDPolicy
         'lblresult
         '
         Me.lblresult.AutoSize = True
-        Me.lblresult.Location = New System.Drawing.Point(7, 36)
+        Me.lblresult.Location = New System.Drawing.Point(7, 8)
         Me.lblresult.Name = "lblresult"
         Me.lblresult.Size = New System.Drawing.Size(0, 16)
         Me.lblresult.TabIndex = 0
