@@ -1044,7 +1044,7 @@ Public Class FrmPOCirDDPolicy
             ' ddstime is read as HHMM in its first four characters. Values "0830" and "1300" give
             ' the text "08:30, 13:00", and the ", " separator is what the edit handler splits on.
             strSQL += " select ddlocationid, DDSDAYOFWEEK, LISTAGG(substr(ddstime,1,2)||':'|| substr(ddstime,3,2) ,', ')"
-            strSQL += "  within group (order by ddsdayofweek) as times"
+            strSQL += "  within group (order by ddstime) as times"
             strSQL += "  from lib_ddservicedate"
             strSQL += " group by ddlocationid,ddsdayofweek) v"
             ' The left join keeps service times whose location has no matching row, with an empty
@@ -1077,6 +1077,7 @@ Public Class FrmPOCirDDPolicy
                                               )
                 Next
             End With
+            Call cbolocation_SelectedIndexChanged(Nothing, New System.EventArgs)
             If dgvDstimes.RowCount > 0 Then
                 tsbDelDDTimes.Enabled = True
             Else
