@@ -155,10 +155,10 @@ Public Class FrmPOCirDDSetPriority
             ' An empty result means no row has this id, which leads to an insert. Any other value
             ' leaves the result True, which leads to an update.
             If s Is Nothing Then
-                If Dbex.GetError = "" Then
+                If Dbex.GetError <> "" Then
                     MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", FormID, 4, "1") & Dbex.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                    IsExitsLevel = False
                 End If
+                IsExitsLevel = False
             ElseIf s = "" Then
                 IsExitsLevel = False
             End If
@@ -191,7 +191,11 @@ Public Class FrmPOCirDDSetPriority
     Private Sub txtTime_KeyDown(sender As Object, e As KeyEventArgs) Handles txtTime.KeyDown
         If e.KeyCode = Keys.Return Then
             If txtTime.Text.Trim <> "" Then
-                times = CInt(txtTime.Text)
+                If Not Integer.TryParse(txtTime.Text.Trim, times) Then
+                    MessageBox.Show("กรุณากำหนดจำนวนระดับความสำคัญตั้งแต่ 1 - 10 ")
+                    txtTime.Text = ""
+                    Exit Sub
+                End If
                 ' txtTime takes at most two characters, and counts above 10 are rejected here. A
                 ' count of 0 removes every row.
                 If times > 10 Then
@@ -301,8 +305,11 @@ Public Class FrmPOCirDDSetPriority
             Dim i As Integer = dgvPriority.CurrentRow.Index
             dgvPriority.Rows.RemoveAt(i)
             dgvPriority.Refresh()
-            dgvPriority.CurrentCell = dgvPriority.Rows(0).Cells(1)
-            dgvPriority.Rows(0).Selected = True
+            If dgvPriority.Rows.Count > 0 Then
+                dgvPriority.CurrentCell = dgvPriority.Rows(0).Cells(1)
+                dgvPriority.Rows(0).Selected = True
+            End If
+            txtTime.Text = dgvPriority.Rows.Count.ToString
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", FormID, 9, "1") & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -328,7 +335,7 @@ Public Class FrmPOCirDDSetPriority
                     cell.Style.BackColor = ColorDialog1.Color
                     ' The clicked colour cell was selected above, and a selected cell paints in
                     ' the selection colour. Moving the selection away lets the new BackColor show.
-                    Dim aCell As DataGridViewCell = TryCast(sender, DataGridView)(1, 1)
+                    Dim aCell As DataGridViewCell = TryCast(sender, DataGridView)(1, e.RowIndex)
                     If Not aCell.Selected Then
                         aCell.DataGridView.ClearSelection()
                         aCell.DataGridView.CurrentCell = aCell
