@@ -90,6 +90,9 @@ Public Class FrmPOCirDeposit
                   {New Database.SQLParam(":val", If(rbtDeposit.Checked = True, "1", "0"), OracleDbType.Varchar2, 100)}
         Dim db As New Database.DbExecute
         db.Execute(strSQL, prams)
+        If db.GetError <> "" Then
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", FormID, Opt, "1") & db.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End If
     End Sub
     ''' <summary>
     ''' Keeps the table in dtItemclassInsureVal so that btnAdd can hand it to frmInsureRate without
@@ -153,6 +156,11 @@ Public Class FrmPOCirDeposit
                 ' row update fails. Each row error is shown and the loop goes on to the next item
                 ' class.
                 db.Execute(strSQL, prams)
+                If db.GetError <> "" Then
+                    MessageBox.Show(db.GetError)
+                    Exit Sub
+                End If
+                Dim saved As Boolean = True
 
                 For Each row As DataGridViewRow In dgvInsure.Rows
                     strSQL = " update lib_itemclass set insurevalue  = :insureval "
@@ -163,9 +171,12 @@ Public Class FrmPOCirDeposit
                     db.Execute(strSQL, prams1)
                     If db.GetError <> "" Then
                         MessageBox.Show(db.GetError)
+                        saved = False
                     End If
                 Next
-                MessageBox.Show("บันทึกข้อมูลเรียบร้อยแล้ว")
+                If saved Then
+                    MessageBox.Show("บันทึกข้อมูลเรียบร้อยแล้ว")
+                End If
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
             End Try
@@ -182,11 +193,19 @@ Public Class FrmPOCirDeposit
                        {New Database.SQLParam(":val", inType, OracleDbType.Varchar2, 100), _
                         New Database.SQLParam(":keyname", "INSURETYPE", OracleDbType.Varchar2, 100)}
                     db.Execute(strSQL, prams)
+                    If db.GetError <> "" Then
+                        MessageBox.Show(db.GetError)
+                        Exit Sub
+                    End If
 
                     Dim param() As Database.SQLParam = _
                        {New Database.SQLParam(":val", txtrate.Text.Trim(), OracleDbType.Varchar2, 100), _
                         New Database.SQLParam(":keyname", "INSUREPERCENT", OracleDbType.Varchar2, 100)}
                     db.Execute(strSQL, param)
+                    If db.GetError <> "" Then
+                        MessageBox.Show(db.GetError)
+                        Exit Sub
+                    End If
 
                     MessageBox.Show("บันทึกข้อมูลเรียบร้อยแล้ว")
                 Catch ex As Exception
@@ -234,7 +253,10 @@ Public Class FrmPOCirDeposit
             If dgvInsure.Rows.Count = 0 Then
                 Load_Type0ItemClassRate()
             End If
-            arate = CDbl(txtInsureallItemclass.Text.Trim)
+            If Not Double.TryParse(txtInsureallItemclass.Text.Trim, arate) Then
+                MessageBox.Show("กรุณาระบุอัตราค่ามัดจำ")
+                Exit Sub
+            End If
             For Each row As DataGridViewRow In dgvInsure.Rows
                 row.Cells("colinsurerate").Value = arate
             Next
@@ -256,7 +278,7 @@ Public Class FrmPOCirDeposit
         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
             dtrate = frm.dtrate
         End If
-        If Not IsNothing(dtrate) Then
+        If Not IsNothing(dtrate) AndAlso dtrate.Columns.Contains("itemclassid") Then
             For Each rw As DataGridViewRow In dgvInsure.Rows
                 ' itemclassid is compared as quoted text, for example "itemclassid = '12'".
                 row = dtrate.Select("itemclassid = '" & rw.Cells("colitemclassid").Value.ToString() & "'")
