@@ -32,7 +32,7 @@ Public Class FrmPOCirMain
         Dim strSQL As String = "select sysid from lib_systemcontrol"
         strSQL &= " where useflag=1 and sysid = '27' "
         Dim dt As DataTable = (New DbExecute).GetRows(strSQL)
-        If dt.Rows.Count = 0 Then
+        If dt Is Nothing OrElse dt.Rows.Count = 0 Then
             tbCirculation.TabPages.Remove(tpSelfcir)
         End If
     End Sub
@@ -53,7 +53,7 @@ Public Class FrmPOCirMain
     Private Sub tbCirculation_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbCirculation.SelectedIndexChanged
         Try
             ' Every tab switch disposes the page's control and builds a new one, so unsaved edits
-            ' on a page are lost and its data is reloaded. Errors here are swallowed.
+            ' on a page are lost and its data is reloaded. Errors here are shown in a message.
             Dim strName As String = tbCirculation.TabPages(tbCirculation.SelectedIndex).Name
             Select Case strName
 
@@ -119,7 +119,7 @@ Public Class FrmPOCirMain
 
             End Select
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -205,9 +205,9 @@ Public Class FrmPOCirMain
 
     Private times As Integer = 0
     Private Sub txtTime_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTime.Leave
-        ' The text must be a whole number. CInt throws on empty or non-numeric text, and nothing
-        ' in this handler catches it.
-        times = CInt(txtTime.Text)
+        ' The text must be a whole number. Empty or non-numeric text is ignored and the grid is
+        ' left as it is.
+        If Not Integer.TryParse(txtTime.Text, times) Then Exit Sub
         Addrow(times)
         times = 0
     End Sub
@@ -370,6 +370,7 @@ Public Class FrmPOCirMain
             Else
                 ' Answering No returns before lib_parameter is written, so the stored setting
                 ' stays as it was.
+                RestoreGrpSumcirChoice(False)
                 Exit Sub
             End If
         Else
@@ -377,6 +378,7 @@ Public Class FrmPOCirMain
             If MessageBox.Show(msg & rbtGrpSumcirClose.Text, "", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
                 pnlGrpsumcir.Controls.Clear()
             Else
+                RestoreGrpSumcirChoice(True)
                 Exit Sub
             End If
         End If
@@ -388,7 +390,15 @@ Public Class FrmPOCirMain
                                                 New SQLParam(":value", rbtGrpSumCir.Checked.ToString, OracleDbType.Varchar2, 100),
                                                 New SQLParam(":key", "grpsumcir", OracleDbType.Varchar2, 100)
                                                 })
+            If action = 0 Then
+                MessageBox.Show(dbe.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                RestoreGrpSumcirChoice(Not rbtGrpSumCir.Checked)
+                Exit Sub
+            End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            RestoreGrpSumcirChoice(Not rbtGrpSumCir.Checked)
+            Exit Sub
         End Try
 
         ' The choice of control is taken from the stored parameter, not from the radio buttons.
@@ -411,6 +421,18 @@ Public Class FrmPOCirMain
         End If
     End Sub
 
+    Private Sub RestoreGrpSumcirChoice(ByVal grpsumcir As Boolean)
+        RemoveHandler rbtGrpSumCir.CheckedChanged, AddressOf rbtGrpSumcir_CheckedChanged
+        rbtGrpSumCir.Checked = grpsumcir
+        rbtGrpSumcirClose.Checked = Not grpsumcir
+        If grpsumcir Then
+            pnlGrpsumcir.Controls.Add(UcCirGroupSumcir)
+        Else
+            pnlGrpsumcir.Controls.Clear()
+        End If
+        AddHandler rbtGrpSumCir.CheckedChanged, AddressOf rbtGrpSumcir_CheckedChanged
+    End Sub
+
     Private Sub FrmPOCirMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The patron page is the first page, and changing the selected tab does not run for the
         ' page shown at start, so that page is filled here.
@@ -425,7 +447,7 @@ Public Class FrmPOCirMain
             ucPatron.Dock = DockStyle.Fill
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Class
