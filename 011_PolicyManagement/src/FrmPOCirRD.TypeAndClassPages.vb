@@ -28,7 +28,7 @@ Partial Public Class FrmPOCirRD
             fm.ShowDialog()
             If fm.DialogResult = Windows.Forms.DialogResult.OK Then
                 ht = fm.ht
-                If ht Is Nothing OrElse ht.Count <> 0 Then
+                If ht IsNot Nothing AndAlso ht.Count <> 0 Then
                     With dgvDeType.Rows(e.RowIndex)
                         ' CInt rounds any fractional cost before it is shown. Example: 1500 is
                         ' shown as "1,500".
@@ -142,7 +142,7 @@ Partial Public Class FrmPOCirRD
             fm.ShowDialog()
             If fm.DialogResult = Windows.Forms.DialogResult.OK Then
                 ht = fm.ht
-                If ht Is Nothing OrElse ht.Count <> 0 Then
+                If ht IsNot Nothing AndAlso ht.Count <> 0 Then
                     With dgvReqType.Rows(e.RowIndex)
                         .Cells(ColAgr.Name).Value = ht.Item("DDAGREEMENT").ToString
                         ' The dialog's values must parse as Decimal or CDec throws here. Example:
@@ -216,7 +216,7 @@ Partial Public Class FrmPOCirRD
             fm.ShowDialog()
             If fm.DialogResult = Windows.Forms.DialogResult.OK Then
                 ht = fm.ht
-                If ht Is Nothing OrElse ht.Count <> 0 Then
+                If ht IsNot Nothing AndAlso ht.Count <> 0 Then
                     With dgvLogCo.Rows(e.RowIndex)
                         .Cells(ColLOGISTICCOMPNAME.Name).Value = ht.Item("LOGISTICCOMPNAME").ToString
                         .Cells(ColTRACKINGLINK.Name).Value = ht.Item("TRACKINGLINK").ToString
