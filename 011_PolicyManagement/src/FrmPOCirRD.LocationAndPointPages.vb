@@ -84,7 +84,7 @@ Partial Public Class FrmPOCirRD
                 RePageLocaion()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -94,16 +94,16 @@ Partial Public Class FrmPOCirRD
             Dim _Index As Integer = DgvNlocation.CurrentRow.Index
             If _Index = -1 Then Exit Sub
             If DgvNlocation.Rows(_Index).Cells(ColMainLocFlag.Name).Value.ToString = "1" Then 'กรณีถ้าคลิกที่ LocationID เป็นสาขาหลัก
-                ' This check runs before the replacement dialog. If the user confirms here, the
-                ' branch's point-delivery links are already deleted, even if the dialog is then
-                ' cancelled.
-                If Not CheckPointDLink(_Index) Then Exit Sub
+                ' The warning comes before the replacement dialog, but the branch's point-delivery
+                ' links are deleted only after it, so cancelling the dialog leaves them in place.
+                If Not CheckPointDLink(_Index, False) Then Exit Sub
                 ' The dialog for choosing a new main branch appears only when another branch would
                 ' remain. A lone main branch is removed directly.
                 If NDDLOCATION.Rows.Count - 1 > 0 Then
                     Dim _FrmPOCirRDManageLocMain As New FrmPOCirRDManageLocMain(NDDLOCATION, DgvNlocation.Rows(_Index).Cells(ColNLocID.Name).Value.ToString)
                     If Not _FrmPOCirRDManageLocMain.ShowDialog = Windows.Forms.DialogResult.OK Then Exit Sub
                 End If
+                If DgvNlocation.Rows(_Index).Cells(ColNLocckPoint.Name).Value Then cirfunc.DelNDDPOINTLINKbyLocation(DgvNlocation.Rows(_Index).Cells(ColNLocID.Name).Value.ToString)
             End If
             Dim up As Boolean = (cirfunc.DelNDDLOCATION(DgvNlocation.Rows(_Index).Cells(ColNLocID.Name).Value.ToString))
             If up Then
@@ -114,16 +114,16 @@ Partial Public Class FrmPOCirRD
     End Sub
     ''' <summary>
     ''' Returns True when point delivery is off, because there is nothing to remove. Also returns
-    ''' True after the user confirms and the branch's point links are deleted. Returns False only
-    ''' when the user answers No.
+    ''' True after the user confirms and, unless delLinks is False, the branch's point links are
+    ''' deleted. Returns False only when the user answers No.
     ''' </summary>
-    Private Function CheckPointDLink(ByVal rowindex As Integer) As Boolean
+    Private Function CheckPointDLink(ByVal rowindex As Integer, Optional ByVal delLinks As Boolean = True) As Boolean
         'CheckPointDLink จะใช้สำหรับตรวจสอบ Point Delivery ที่เปิดเอาไว้ แล้วมีข้อกำหนดการสั่งหนังสือล่วงหน้าให้บริการ Pointdelivery หรือไม่
         'ถ้าปิด Location แล้ว ให้บริการ Point Delivery ต่อ จะทำให้ ข้อมูลการให้บริการ Point Delivery ขาดไป
         'ถ้าผู้ใช้ต้องการ เปิด Point Delivery ต่อ สำหรับ location นี้ จะต้องกำหนด LIMIT DATE การสั่งบริการ Point Delivery ให้ได้รับหนังสือก่อน เริ่ม Trip ที่ลูกค้าสั่ง 
         If DgvNlocation.Rows(rowindex).Cells(ColNLocckPoint.Name).Value Then
             If MessageBox.Show(String.Format("การปิด Point Delivery จะส่งผลให้กฎการให้บริการ Point Delivery {0}สำหรับสาขา ถูกปิดด้วย ต้องการยืนยันหรือไม่", vbNewLine), "", MessageBoxButtons.YesNo, Windows.Forms.MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes Then
-                cirfunc.DelNDDPOINTLINKbyLocation(DgvNlocation.Rows(rowindex).Cells(ColNLocID.Name).Value.ToString)
+                If delLinks Then cirfunc.DelNDDPOINTLINKbyLocation(DgvNlocation.Rows(rowindex).Cells(ColNLocID.Name).Value.ToString)
                 Return True
             Else
                 Return False
@@ -324,7 +324,7 @@ Partial Public Class FrmPOCirRD
                 GetNDDPOINT()
                 ' Single quotes are doubled so that a name such as O'Neil stays a valid filter
                 ' expression.
-                Dim rowFilter As String = String.Format("POINTNAME LIKE '%{0}%'", tbxPsearch.Text.Replace("'", "''"))
+                Dim rowFilter As String = String.Format("POINTNAME LIKE '%{0}%'", System.Text.RegularExpressions.Regex.Replace(tbxPsearch.Text, "[\[\]*%]", "[$0]").Replace("'", "''"))
                 Dim sort As String = "POINTNAME ASC"
                 Dim dv As DataView = New DataView(NDDPOINT, rowFilter, sort, DataViewRowState.CurrentRows)
                 NDDPOINT = Nothing
