@@ -31,7 +31,7 @@ Partial Public Class FrmPOCirRD
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -76,7 +76,7 @@ Partial Public Class FrmPOCirRD
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -114,7 +114,7 @@ Partial Public Class FrmPOCirRD
                 End If
             End With
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -194,7 +194,7 @@ Partial Public Class FrmPOCirRD
                 RePageCollection()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -206,7 +206,7 @@ Partial Public Class FrmPOCirRD
                 RePageCollection()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
