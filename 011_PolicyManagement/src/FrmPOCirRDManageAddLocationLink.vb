@@ -51,13 +51,14 @@ Public Class FrmPOCirRDManageAddLocationLink
                     Else
                         'time
                         PointID = .Cells(ColPLocationID.Name).Value.ToString
-                        Dim FrmPointTime As New FrmPOCirRDManagePoineLinkTime(1, locationid, PointID, .Cells(ColPLTypeName.Name).Value.ToString, .Cells(ColPLocationName.Name).Value.ToString)
+                        Using FrmPointTime As New FrmPOCirRDManagePoineLinkTime(1, locationid, PointID, .Cells(ColPLTypeName.Name).Value.ToString, .Cells(ColPLocationName.Name).Value.ToString)
                         Me.Hide()
                         If FrmPointTime.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
                             DialogResult = Windows.Forms.DialogResult.OK
 
                         End If
+                        End Using
 
                     End If
                 Else
