@@ -24,9 +24,11 @@ Public Class FrmPOCirRDManageLocationCo
             ' At most 9 characters once commas are removed. Empty text is rejected.
             If tbxShipping.Text.Length = 0 Or tbxShipping.Text.Replace(",", "").Length > 9 Then tbxShipping.Focus() : Exit Sub
 
+            Dim clearMainlib As Boolean = False
+            Dim delPointLinks As Boolean = False
             If ckMainlib.Enabled = True And ckMainlib.Checked = True Then
                 If MessageBox.Show("ต้องการเปลี่ยนห้องสมุดหลักใหม่ หรือไม่", "", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes Then
-                    cirfunc.UpdateNDDLOCATION("", "mainlibflag", "0", "")
+                    clearMainlib = True
                 Else
                     ' Declining unchecks the box and saves nothing.
                     ckMainlib.Checked = False
@@ -38,12 +40,12 @@ Public Class FrmPOCirRDManageLocationCo
             GetReqTypeData()
 
             ' Only switching point delivery from on to off asks for confirmation. On Yes, this
-            ' location's point links are deleted before saving. On No, nothing is saved.
+            ' location's point links are deleted after saving. On No, nothing is saved.
             If ht("POINTDELFLAG").ToString <> defaultPoint Then
                 If ht("POINTDELFLAG").ToString = "0" Then
                     If MessageBox.Show(String.Format("การ ปิด Point Delivery จะส่งผลให้กฎการให้บริการ Point Delivery {0}สำหรับสาขา ถูกปิดด้วย ต้องการยืนยันหรือไม่", vbCrLf), "", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.Yes Then
 
-                        cirfunc.DelNDDPOINTLINKbyLocation(LOCATIONID)
+                        delPointLinks = True
                     Else
                         Exit Sub
                     End If
@@ -52,6 +54,13 @@ Public Class FrmPOCirRDManageLocationCo
 
             If cirfunc.UpdateNDDLOCATION(LOCATIONID, ht("SHIPPINGCOST").ToString, ht("MAINLIBFLAG").ToString, ht("HOMEDELFLAG").ToString, ht("POINTDELFLAG").ToString, ht("FILEDELFLAG").ToString, ht("DUEDATEFLAG").ToString) Then
                 ' The dialog closes only when the update returns True.
+                If clearMainlib Then
+                    cirfunc.UpdateNDDLOCATION("", "mainlibflag", "0", "")
+                    cirfunc.UpdateNDDLOCATION(LOCATIONID, ht("SHIPPINGCOST").ToString, ht("MAINLIBFLAG").ToString, ht("HOMEDELFLAG").ToString, ht("POINTDELFLAG").ToString, ht("FILEDELFLAG").ToString, ht("DUEDATEFLAG").ToString)
+                End If
+                If delPointLinks Then
+                    cirfunc.DelNDDPOINTLINKbyLocation(LOCATIONID)
+                End If
                 DialogResult = Windows.Forms.DialogResult.OK
             End If
         Catch ex As Exception
