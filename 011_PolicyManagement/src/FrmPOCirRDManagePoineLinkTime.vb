@@ -103,6 +103,9 @@ Public Class FrmPOCirRDManagePoineLinkTime
                 btOk.Enabled = False
             End If
         Catch ex As Exception
+            btAdd.Enabled = False
+            btOk.Enabled = False
+            MessageBox.Show(ex.Message)
         End Try
 
     End Function
