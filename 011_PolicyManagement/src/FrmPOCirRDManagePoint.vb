@@ -85,6 +85,7 @@ Public Class FrmPOCirRDManagePoint
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
 
