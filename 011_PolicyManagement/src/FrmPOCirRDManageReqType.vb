@@ -115,16 +115,19 @@ Public Class FrmPOCirRDManageReqType
 
             If cirfunc.UpdateNDDREQUESTTYPE(DDREQTYPEID, tbxAgr.Text, statusid, tbxCRate.Text.Replace(",", ""), tbxMTC.Text.Replace(",", "")) Then
                 Me.DialogResult = System.Windows.Forms.DialogResult.OK
+            Else
+                Exit Sub
             End If
 
             GetReqTypeData()
 
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", 3, 1, "1") + vbNewLine + ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
         End Try
 
-        ' This is also reached after the Catch, so the dialog returns OK even when the save
-        ' returned False or threw.
+        ' This is only reached after the save returned True, so the dialog returns OK only
+        ' when the values were stored.
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
     End Sub
 
