@@ -50,11 +50,24 @@ Public Class FrmPOCollection
         End If
         Dim dtb As DataTable
         With New BelsaVik.Database.DbExecute
-            totalRecord = CInt(.GetResult(strSQL))
+            Dim countStr As String = .GetResult(strSQL)
             errMsg = .GetError
             If errMsg <> "" Then
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 3, "1") & vbNewLine & errMsg, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Return
+            End If
+            totalRecord = CInt(countStr)
+
+            ' Number of pages, rounded up, e.g. 31 records at 15 per page gives 3. Zero records gives
+            ' 0, so the minimum is forced to 1 to keep the "/ n" label and the page number at 1 or
+            ' more.
+            pageMax = CInt(Math.Ceiling(totalRecord / perPage))
+            If pageMax = 0 Then pageMax = 1
+
+            ' Pulls pageNo back into range when the total has shrunk, such as after a delete or a
+            ' narrower filter.
+            If pageMax < pageNo Then
+                pageNo = pageMax
             End If
 
             strSQL = "select * from ("
@@ -80,18 +93,6 @@ Public Class FrmPOCollection
                 End If
             End If
         End With
-
-        ' Number of pages, rounded up, e.g. 31 records at 15 per page gives 3. Zero records gives
-        ' 0, so the minimum is forced to 1 to keep the "/ n" label and the page number at 1 or
-        ' more.
-        pageMax = CInt(Math.Ceiling(totalRecord / perPage))
-        If pageMax = 0 Then pageMax = 1
-
-        ' Pulls pageNo back into range when the total has shrunk, such as after a delete or a
-        ' narrower filter.
-        If pageMax < pageNo Then
-            pageNo = pageMax
-        End If
 
         For Each dr As DataRow In dtb.Rows
             dgvCollection.Rows.Add(1)
