@@ -177,6 +177,10 @@ Public Class FrmPOLocation
             ' 1 whose client's latest online record still has no logoff date. One such client is
             ' enough to keep the branch.
             vcount = DbExecute.ExecuteScalar(strSQL, New SQLParam(":locationid", pair.Key, OracleDbType.Varchar2, 100))
+            If DbExecute.GetError() <> "" Then
+                MessageBox.Show(DbExecute.GetError(), "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return False
+            End If
             If vcount > 0 Then deleregionid.Add(pair.Value)
         Next
         '--ถ้าแจ้ง พร้อมให้ลบที่ลบได้ --
@@ -205,11 +209,19 @@ Public Class FrmPOLocation
                 strSQL &= " where locationid = :locationid"
                 DbExecute.Execute(strSQL, New SQLParam(":statusid", "0", OracleDbType.Varchar2, 100),
                                   New SQLParam(":locationid", pair.Key, OracleDbType.Varchar2, 100))
+                If DbExecute.GetError() <> "" Then
+                    MessageBox.Show(DbExecute.GetError(), "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Return True
+                End If
 
                 strSQL = "update lib_location set locationstatus = :statusid"
                 strSQL &= " where locationid = :locationid"
                 DbExecute.Execute(strSQL, New SQLParam(":statusid", "0", OracleDbType.Varchar2, 100),
                                   New SQLParam(":locationid", pair.Key, OracleDbType.Varchar2, 100))
+                If DbExecute.GetError() <> "" Then
+                    MessageBox.Show(DbExecute.GetError(), "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Return True
+                End If
             Next
             MessageBox.Show("ลบรายการเรียบร้อยแล้ว", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
             bret = True
@@ -304,18 +316,19 @@ Public Class FrmPOLocation
         Dim msg As String = ""
         msg &= getMessage("ท่านต้องการแก้ไขข้อมูลจำนวน {0} รายการ ใช่หรือไม่", locations.Count)
         If MessageBox.Show(msg, "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-            For Each drow As DataGridViewRow In dgvOpenhour.Rows
-                If CBool(drow.Cells("colOpenhourCheck").Value) = True Then
-                    Dim frm As New FrmOpeninghour(3, dgvOpenhour("colOpenhourlocID", drow.Index).Value.ToString, dgvOpenhour("dayofweek", drow.Index).Value.ToString)
-                    frm.Text = getMessage("ข้อมูลเวลา")
-                    Select Case frm.ShowDialog
-                        Case DialogResult.OK
-                            '--โหลดข้อมูลใน datagridview อีกครั้ง
-                            Load_OpenHour()
-                        Case DialogResult.Retry
-                            MsgBox(getMessage("ลองอีกครั้ง"))
-                    End Select
-                End If
+            Dim selected = (From r In dgvOpenhour.Rows.Cast(Of DataGridViewRow)()
+                            Where CBool(r.Cells("colOpenhourCheck").Value)
+                            Select New KeyValuePair(Of String, String)(r.Cells("colOpenhourlocID").Value.ToString, r.Cells("dayofweek").Value.ToString)).ToList()
+            For Each pair As KeyValuePair(Of String, String) In selected
+                Dim frm As New FrmOpeninghour(3, pair.Key, pair.Value)
+                frm.Text = getMessage("ข้อมูลเวลา")
+                Select Case frm.ShowDialog
+                    Case DialogResult.OK
+                        '--โหลดข้อมูลใน datagridview อีกครั้ง
+                        Load_OpenHour()
+                    Case DialogResult.Retry
+                        MsgBox(getMessage("ลองอีกครั้ง"))
+                End Select
             Next
         End If
     End Sub
