@@ -53,8 +53,8 @@ Public Class FrmPOSrlBinding
         TsBindParaDel.Enabled = False
 
         strSQL = "select a.*, LOCATIONNAMETHAI "
-        ' Index 0 is the inserted all-branches row, so no branch condition is added.
-        If cmbLocation.SelectedIndex = 0 Then
+        ' Index 0 is the inserted all-branches row, and -1 means the list was not loaded, so no branch condition is added.
+        If cmbLocation.SelectedIndex <= 0 Then
             strSQL &= "from LIB_SRLBINDINGPARAMETER a, lib_location b where a.locationid=b.locationid "
         Else
             strSQL &= "from LIB_SRLBINDINGPARAMETER a, lib_location b where a.locationid=b.locationid and b.locationid = '" & cmbLocation.SelectedValue.ToString.Replace("'", "''") & "' "
