@@ -186,10 +186,14 @@ Public Class FrmPOSrlClaim
                 strSQL = "delete from LIB_SRLCLAIMMESSAGE where cdid=:cdid"
 
                 DbExecute.OpenConn(Nothing)
-                Comm = New OracleCommand(strSQL, DbExecute.Conn)
-                Comm.Parameters.Add(New OracleParameter("cdid", dr.Key))
-                Comm.ExecuteNonQuery()
-                DbExecute.CloseConn(Nothing)
+                Try
+                    Comm = New OracleCommand(strSQL, DbExecute.Conn)
+                    Comm.Parameters.Add(New OracleParameter("cdid", dr.Key))
+                    Comm.ExecuteNonQuery()
+                Finally
+                    If Comm IsNot Nothing Then Comm.Dispose()
+                    DbExecute.CloseConn(Nothing)
+                End Try
                 loadAllDoc()
             Else
                 For Each gvr As DataGridViewRow In dgvDocClaim2.Rows
