@@ -70,6 +70,17 @@ Public Class FrmPOSrlHTag
             Return
         End If
 
+        ' "/" is floating division in VB, so Ceiling rounds a partial page up. For example, 45
+        ' tags / 20 = 2.25 gives 3 pages. Zero tags gives 0, which the next check lifts to 1 so
+        ' the "page / pages" labels never show 0.
+        pageMax = CInt(System.Math.Ceiling(totalRecord / perPage))
+        If pageMax = 0 Then
+            pageMax = 1
+        End If
+        If pageMax < pageNo Then
+            pageNo = pageMax
+        End If
+
         ' Oracle assigns rownum as rows come out of a query, before any outer filter. The inner
         ' query sorts by tagid, the middle one numbers the sorted rows, and only the outer one
         ' filters on that number. Filtering rownum directly with a lower bound above 1 would
@@ -88,17 +99,6 @@ Public Class FrmPOSrlHTag
                                 MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Return
             End If
-        End If
-
-        ' "/" is floating division in VB, so Ceiling rounds a partial page up. For example, 45
-        ' tags / 20 = 2.25 gives 3 pages. Zero tags gives 0, which the next check lifts to 1 so
-        ' the "page / pages" labels never show 0.
-        pageMax = CInt(System.Math.Ceiling(totalRecord / perPage))
-        If pageMax = 0 Then
-            pageMax = 1
-        End If
-        If pageMax < pageNo Then
-            pageNo = pageMax
         End If
 
         ' The whole Tag table is cleared, so the dataset mirrors only the page currently shown,
