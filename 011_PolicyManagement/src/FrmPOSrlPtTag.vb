@@ -69,6 +69,13 @@ Public Class FrmPOSrlPtTag
 
         lblPt.Text = getMessage("รูปแบบที่มีทั้งหมด {0} รายการ", totalRecord.ToString("#,##0"))
 
+        Dim pageAll As Integer = totalRecord
+        ' / gives a Double, so 41 records over 20 per page is 2.05, rounded up to 3. With no
+        ' records the result is 0, which the next line lifts to 1.
+        pageMax = Math.Ceiling(pageAll / perPage)
+        If pageMax = 0 Then pageMax = 1
+        If pageMax < pageNo Then pageNo = pageMax
+
         strSQL = "select * from ("
         strSQL &= "select rownum as myrow, a.* from ("
         strSQL &= "select tmpid,tmpname,tmpdata,tmptagid,indicator1,indicator2 from lib_srltemplate order by tmpname) a)"
@@ -85,13 +92,6 @@ Public Class FrmPOSrlPtTag
                 Exit Sub
             End If
         End If
-
-        Dim pageAll As Integer = totalRecord
-        ' / gives a Double, so 41 records over 20 per page is 2.05, rounded up to 3. With no
-        ' records the result is 0, which the next line lifts to 1.
-        pageMax = Math.Ceiling(pageAll / perPage)
-        If pageMax = 0 Then pageMax = 1
-        If pageMax < pageNo Then pageNo = pageMax
 
         For Each dr As DataRow In dt.Rows
             dgvPattern.Rows.Add(1)
@@ -136,11 +136,19 @@ Public Class FrmPOSrlPtTag
         ' stops it with the earlier rows already deleted.
         For Each kvp As KeyValuePair(Of String, String) In arPattern
             strSQL = "delete from LIB_SRLTEMPLATE where TMPID=:tmpid"
-            Db.OpenConn()
-            Comm = New OracleCommand(strSQL, Db.Conn)
-            Comm.Parameters.Add(New OracleParameter("tmpid", kvp.Key))
-            Comm.ExecuteNonQuery()
-            Db.CloseConn()
+            Comm = Nothing
+            Try
+                Db.OpenConn()
+                Comm = New OracleCommand(strSQL, Db.Conn)
+                Comm.Parameters.Add(New OracleParameter("tmpid", kvp.Key))
+                Comm.ExecuteNonQuery()
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Exit For
+            Finally
+                If Comm IsNot Nothing Then Comm.Dispose()
+                Db.CloseConn()
+            End Try
         Next
     End Sub
 
