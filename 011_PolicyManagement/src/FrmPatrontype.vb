@@ -52,9 +52,8 @@ Public Class FrmPatrontype
             ' Statusid is used directly as the list index, which holds because status row 0 has ID
             ' "0" and row 1 has ID "1".
             cboPTTypeStatus.SelectedIndex = PT.Statusid
-            ' Group index is PTGID minus one, so this assumes lib_ptgroup returns rows ordered by
-            ' PTGID with IDs running 1, 2, 3 without gaps; PTGID 2 selects the second row.
-            cboPTTypeGroup.SelectedIndex = PT.PTGID - 1
+            ' The group is selected by its PTGID value, so row order and ID gaps do not matter.
+            cboPTTypeGroup.SelectedValue = CDec(PT.PTGID)
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", Formid, 1, "0") & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
@@ -82,8 +81,8 @@ Public Class FrmPatrontype
                 PT.NameTH = txtPTTypename.Text
                 PT.NameEN = txtPTTypenameEng.Text
                 PT.Statusid = cboPTTypeStatus.SelectedIndex
-                ' Reverse of the load mapping: the first group row (index 0) is saved as PTGID 1.
-                PT.PTGID = cboPTTypeGroup.SelectedIndex + 1
+                ' Reverse of the load mapping: the selected group row is saved by its PTGID value.
+                PT.PTGID = CInt(cboPTTypeGroup.SelectedValue)
                 If PT.SetPTType Then
                     DialogResult = Windows.Forms.DialogResult.OK
                 End If
@@ -93,7 +92,7 @@ Public Class FrmPatrontype
                 PT.NameTH = txtPTTypename.Text
                 PT.NameEN = txtPTTypenameEng.Text
                 PT.Statusid = cboPTTypeStatus.SelectedIndex
-                PT.PTGID = cboPTTypeGroup.SelectedIndex + 1
+                PT.PTGID = CInt(cboPTTypeGroup.SelectedValue)
                 If PT.UpdatePTType Then
                     DialogResult = Windows.Forms.DialogResult.OK
                 End If
