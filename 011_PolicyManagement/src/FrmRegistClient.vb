@@ -138,7 +138,7 @@ Public Class FrmRegistClient
             _clientid = ""
          Else
             If dt.Rows.Count = 0 Then 'ยังไม่มี Mac นี้ในฐานข้อมูล
-               _clientid = "" 'new
+               If openmode = mode.mode_new Then _clientid = "" 'new
             ElseIf dt.Rows.Count > 0 Then 'มี Mac นี้ในฐานข้อมูลแล้ว
                openmode = mode.mode_edit
                _clientid = dt.Rows(0).Item("ClientID").ToString
@@ -171,7 +171,7 @@ Public Class FrmRegistClient
          Dim db = New BelsaVik.Database.DbExecute
          Dim dt As DataTable = db.GetRows(strSQL)
          'Add none in table too
-         dt.Rows.Add("0", "None", getMessage("ไม่ระบุ"))
+         dt.Rows.Add("0", "None", getMessage("ไม่ระบุ"), getMessage("ไม่ระบุ"))
 
          If db.GetError <> "" Then
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 3, "1") & vbCrLf & db.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -243,6 +243,8 @@ Public Class FrmRegistClient
             'ตรวจสอบความผิดพลาดจาก BelsaVik เช่น ต่อ CON ไม่ได้
             If db.GetError <> "" Then
                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 4, "1") & vbCrLf & db.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+               DialogResult = System.Windows.Forms.DialogResult.Retry
+               Exit Sub
             End If
 
             DialogResult = System.Windows.Forms.DialogResult.OK
