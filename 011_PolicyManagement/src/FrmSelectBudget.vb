@@ -414,7 +414,9 @@ Public Class FrmSelectBudget
     Private Sub createColorImage(ByVal _color As String, ByVal index As Integer, ByVal description As String)
         Dim bm As New Bitmap(imgIcon.ImageSize.Width, imgIcon.ImageSize.Height)
         Using g As Graphics = Graphics.FromImage(bm)
-            g.FillEllipse(New SolidBrush(ColorTranslator.FromHtml(_color)), 0, 0, bm.Width, bm.Height)
+            Using br As New SolidBrush(ColorTranslator.FromHtml(_color))
+                g.FillEllipse(br, 0, 0, bm.Width, bm.Height)
+            End Using
             If index < imgIcon.Images.Count Then
                 imgIcon.Images(index) = bm
             Else
@@ -551,6 +553,7 @@ Public Class FrmSelectBudget
     Private Sub ClearBackColor()
         Dim iNodes As TreeNodeCollection = Me.trvBudget.Nodes
         For Each node As TreeNode In iNodes
+            node.BackColor = Color.White
             ClearRecursive(node)
         Next
     End Sub
