@@ -28,8 +28,9 @@ Public Class FrmSpineColor
     ''' </summary>
     Private Sub createColorImage(color As String, index As Integer)
         Dim bm As New Bitmap(imlColor.ImageSize.Width, imlColor.ImageSize.Height)
-        Dim g As Graphics = Graphics.FromImage(bm)
-        g.FillRectangle(New SolidBrush(ColorTranslator.FromHtml(color)), 0, 0, bm.Width, bm.Height)
+        Using g As Graphics = Graphics.FromImage(bm), br As New SolidBrush(ColorTranslator.FromHtml(color))
+            g.FillRectangle(br, 0, 0, bm.Width, bm.Height)
+        End Using
         Select Case index < imlColor.Images.Count
             Case True
                 imlColor.Images(index) = bm
@@ -301,10 +302,9 @@ Public Class FrmSpineColor
         If dlgColor.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' The database is written only when the chosen colour differs from the current one.
             If ColorTranslator.ToHtml(dlgColor.Color) <> lvwItem.SubItems(1).Text Then
-                lvwItem.SubItems(1).Text = ColorTranslator.ToHtml(dlgColor.Color)
-                createColorImage(lvwItem.SubItems(1).Text, lvwItem.Index)
-
-                If updateColor(CType(lvwItem.SubItems(2).Text, Integer), lvwItem.SubItems(0).Text, lvwItem.SubItems(1).Text, lvwItem.SubItems(3).Text) Then
+                If updateColor(CType(lvwItem.SubItems(2).Text, Integer), lvwItem.SubItems(0).Text, ColorTranslator.ToHtml(dlgColor.Color), lvwItem.SubItems(3).Text) Then
+                    lvwItem.SubItems(1).Text = ColorTranslator.ToHtml(dlgColor.Color)
+                    createColorImage(lvwItem.SubItems(1).Text, lvwItem.Index)
                 End If
             End If
         End If
@@ -338,14 +338,14 @@ Public Class FrmSpineColor
                 tsbColor.BackColor = dlgColor.Color
 
                 Dim strGroup As String = tscGroup.Text
-                ' An empty prefix turns the pattern into LIKE '%', so the update covers every
-                ' barkey for this bar number and call-number type, not only keys that start with a
-                ' digit.
+                ' The digit group is updated one leading digit at a time, so keys that start with a
+                ' letter keep their colour.
                 If strGroup = "0-9" Then
-                    strGroup = ""
-                End If
-
-                If updateGroup(CType(tscBarNo.Text, Integer), strGroup, ColorTranslator.ToHtml(dlgColor.Color), tscType.Text) Then
+                    For intDigit As Integer = 0 To 9
+                        If Not updateGroup(CType(tscBarNo.Text, Integer), intDigit.ToString, ColorTranslator.ToHtml(dlgColor.Color), tscType.Text) Then Exit For
+                    Next
+                    cmb_SelectedIndexChanged(Nothing, New System.EventArgs)
+                ElseIf updateGroup(CType(tscBarNo.Text, Integer), strGroup, ColorTranslator.ToHtml(dlgColor.Color), tscType.Text) Then
                     cmb_SelectedIndexChanged(Nothing, New System.EventArgs)
                 End If
             End If
@@ -395,10 +395,10 @@ Public Class FrmSpineColor
         ' With the footer shown, the height grows by the sample barcode text measured in Tahoma
         ' 10, plus the vertical spacing.
         If setting.gShowFooter = True Then
-            Dim newImg As New Bitmap(1, 1)
-            Dim BarcodeGraphics As Graphics = Graphics.FromImage(newImg)
-            Dim stringSize As SizeF = BarcodeGraphics.MeasureString(SampleTest.barcode, New Font("Tahoma", 10))
-            pageHeight += SpineLabel.px2cm(stringSize.Height) + setting.gVerSpace
+            Using newImg As New Bitmap(1, 1), BarcodeGraphics As Graphics = Graphics.FromImage(newImg), fnt As New Font("Tahoma", 10)
+                Dim stringSize As SizeF = BarcodeGraphics.MeasureString(SampleTest.barcode, fnt)
+                pageHeight += SpineLabel.px2cm(stringSize.Height) + setting.gVerSpace
+            End Using
         Else
             pageHeight += setting.gVerSpace
         End If
@@ -425,6 +425,10 @@ Public Class FrmSpineColor
         e.Result = New Object() {SpineLabel.genLabelForPrint(CType(e.Argument, LabelSetting), labelData, False, True, pd), True, pd}
     End Sub
     Private Sub bgwPreview_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwPreview.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            MessageBox.Show(e.Error.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
         Dim objAry As Object() = CType(e.Result, Object())
 
         Dim dt As DataTable = CType(objAry(0), DataSet).Tables("DataTable1")
