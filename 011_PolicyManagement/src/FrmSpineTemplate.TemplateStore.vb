@@ -82,7 +82,7 @@ Partial Public Class FrmSpineTemplate
             If dr("displayname").ToString.ToLower = GetSetting("SpineLabel", "Default Template", "name", "").ToLower Then _
                 dr("displayname") = dr("displayname").ToString & " [Default]"
 
-            Using grfx As Graphics = Graphics.FromImage(New Bitmap(1, 1))
+            Using bmp As New Bitmap(1, 1), grfx As Graphics = Graphics.FromImage(bmp)
                 ' The drop-down is never narrower than the combo itself and grows to fit the
                 ' longest display name.
                 intWidth = Math.Max(intWidth, CInt(grfx.MeasureString(dr("displayname").ToString, tscTemplate.Font).Width))
@@ -117,7 +117,7 @@ Partial Public Class FrmSpineTemplate
         strSQL &= "where templatename=:TemplateName "
         strSQL &= "order by templatename"
         Dim params As New List(Of SQLParam)
-        params.Add(New SQLParam("TemplateName", tscTemplate.Text, OracleDbType.NVarchar2, 100))
+        params.Add(New SQLParam("TemplateName", If(tscTemplate.ComboBox.SelectedValue, tscTemplate.Text), OracleDbType.NVarchar2, 100))
         Dim db As New DbExecute
         Dim dt As DataTable = db.GetRows(strSQL, params.ToArray)
         Dim dbError As String = db.GetError
