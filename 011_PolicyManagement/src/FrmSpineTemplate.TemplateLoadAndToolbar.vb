@@ -270,7 +270,7 @@ Partial Public Class FrmSpineTemplate
                 ' The list must be reloaded before selecting, or the new name is not yet in the
                 ' combo.
                 Call getAllTemplate()
-                tscTemplate.SelectedIndex = tscTemplate.FindString(inputTxt)
+                tscTemplate.SelectedIndex = tscTemplate.FindStringExact(inputTxt)
                 Call loadTemplate(CType(Me.tscTemplate.ComboBox.SelectedValue, String))
             End If
         End If
@@ -298,7 +298,7 @@ Partial Public Class FrmSpineTemplate
         Else
             If CopyTemplate(inputTxt) Then
                 Call getAllTemplate()
-                tscTemplate.SelectedIndex = tscTemplate.FindString(inputTxt)
+                tscTemplate.SelectedIndex = tscTemplate.FindStringExact(inputTxt)
                 Call loadTemplate(CType(Me.tscTemplate.ComboBox.SelectedValue, String))
             End If
         End If
