@@ -72,7 +72,7 @@ Partial Public Class FrmSpineTemplate
             Dim ps As PaperSize = cmbPaper.SelectedValue
             ' Only a custom size takes the width and height typed here, converted from cm the same
             ' way as the margins. Standard sizes are passed through unchanged.
-            If ps.Kind = Printing.PaperKind.Custom Then
+            If ps.Kind = Printing.PaperKind.Custom OrElse cmbPaper.Text = "[Custom]" Then
                 ps.RawKind = 0
                 ps.Width = Convert.ToDouble(nudPaperW.Value) / 2.54 * 100
                 ps.Height = Convert.ToDouble(nudPaperH.Value) / 2.54 * 100
@@ -91,7 +91,9 @@ Partial Public Class FrmSpineTemplate
         dlgOpen.Filter = "Image file|*.gif;*.bmp;*.png;*.jpg"
         If dlgOpen.ShowDialog = Windows.Forms.DialogResult.OK Then
             ptbG_LibLogo.Tag = dlgOpen.FileName
+            Dim oldImage As System.Drawing.Image = ptbG_LibLogo.Image
             ptbG_LibLogo.Image = System.Drawing.Image.FromFile(dlgOpen.FileName)
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End If
     End Sub
 
@@ -129,9 +131,9 @@ Partial Public Class FrmSpineTemplate
     End Sub
 
     Private Sub bgwPreview_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bgwPreview.DoWork
-        ' Any failing statement is skipped and the next one still runs, so the worker never raises
-        ' an error to the completed handler.
-        On Error Resume Next
+        ' A failing statement stops the worker, and the error reaches the completed handler
+        ' through e.Error.
+        On Error GoTo 0
         Dim doInput As Object() = e.Argument
         Dim labelSetting = CType(doInput(0), LabelSetting)
         Dim doc = CType(doInput(1), PrintDocument)
@@ -149,6 +151,10 @@ Partial Public Class FrmSpineTemplate
     End Sub
 
     Private Sub bgwPreview_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwPreview.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            MessageBox.Show(e.Error.Message)
+            Return
+        End If
         If e.Result Is Nothing Then Return
         Dim doResult As Object() = e.Result
         Dim dtResult As DataTable = CType(doResult(0), DataSet).Tables(0)
