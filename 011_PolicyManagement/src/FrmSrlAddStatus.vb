@@ -97,13 +97,20 @@ Public Class FrmSrlAddStatus
                 With New DbExecute
                     .OpenConn()
                     Comm = New OracleCommand(strSQL, .Conn)
-                    ' OracleCommand binds by position unless BindByName is set, so parameters must
-                    ' be added in placeholder order.
-                    Comm.Parameters.Add(New OracleParameter("id", iid.ToString()))
-                    Comm.Parameters.Add(New OracleParameter("stname", txtStname.Text))
-                    Comm.Parameters.Add(New OracleParameter("stdesc", txtStdescrip.Text))
-                    Comm.ExecuteNonQuery()
-                    .CloseConn()
+                    Try
+                        ' OracleCommand binds by position unless BindByName is set, so parameters must
+                        ' be added in placeholder order.
+                        Comm.Parameters.Add(New OracleParameter("id", iid.ToString()))
+                        Comm.Parameters.Add(New OracleParameter("stname", txtStname.Text))
+                        Comm.Parameters.Add(New OracleParameter("stdesc", txtStdescrip.Text))
+                        Comm.ExecuteNonQuery()
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Exit Sub
+                    Finally
+                        Comm.Dispose()
+                        .CloseConn()
+                    End Try
                 End With
             Case Else
                 'แก้ไขสถานะหนังสือ
@@ -118,11 +125,18 @@ Public Class FrmSrlAddStatus
                 With New DbExecute
                     .OpenConn()
                     Comm = New OracleCommand(strSQL, .Conn)
-                    Comm.Parameters.Add(New OracleParameter("stname", txtStname.Text))
-                    Comm.Parameters.Add(New OracleParameter("stdesc", txtStdescrip.Text))
-                    Comm.Parameters.Add(New OracleParameter("stid", _stid.ToString()))
-                    Comm.ExecuteNonQuery()
-                    .CloseConn()
+                    Try
+                        Comm.Parameters.Add(New OracleParameter("stname", txtStname.Text))
+                        Comm.Parameters.Add(New OracleParameter("stdesc", txtStdescrip.Text))
+                        Comm.Parameters.Add(New OracleParameter("stid", _stid.ToString()))
+                        Comm.ExecuteNonQuery()
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Exit Sub
+                    Finally
+                        Comm.Dispose()
+                        .CloseConn()
+                    End Try
                 End With
         End Select
         ' OK is set only after the write succeeds, and setting it closes the modal dialog.
