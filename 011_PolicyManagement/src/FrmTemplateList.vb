@@ -287,6 +287,10 @@ Public Class FrmTemplateList
 
             Try
                 ' The new id is max plus one, read inside the same transaction as the inserts.
+                ' The table lock holds other writers until commit, so two copies cannot take
+                ' the same id.
+                dbComm.CommandText = "lock table lib_template in exclusive mode"
+                dbComm.ExecuteNonQuery()
                 strSQL = "select nvl(max(templateid), 0)+1 from lib_template"
                 dbComm.CommandText = strSQL
                 newTemplateID = CInt(dbComm.ExecuteScalar)
