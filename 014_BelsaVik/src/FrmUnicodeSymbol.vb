@@ -208,6 +208,7 @@ Public NotInheritable Class FrmUnicodeSymbol
         Else
             e.Graphics.DrawString(lsbSymbol.Items(e.Index).ToString, lsbSymbol.Font, Brushes.Black, e.Bounds, S)
         End If
+        S.Dispose()
 
     End Sub
 
