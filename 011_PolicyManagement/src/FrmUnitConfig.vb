@@ -53,8 +53,7 @@ Public Class FrmUnitConfig
         ' The defaults run from 1 October of currentYear to 30 September of the following year.
         ' currentYear is the latest stored YEAR, not the value shown in txtYear (MAX plus one).
         ' For example, with MAX(YEAR) 2023, txtYear shows 2024 but the start is 2023-10-01. If
-        ' Load_CurrentBudget swallowed an error and left currentYear empty, CInt here throws out
-        ' of the constructor.
+        ' Load_CurrentBudget swallowed an error, currentYear holds the local clock's year.
         dtpStart.Value = CDate(DateTime.Format(currentYear & "1001", "/"))
         ' The dtpStart assignment above raises dtpStart_ValueChanged, which sets these three
         ' pickers to start plus 364 days. They must be assigned after dtpStart so the 30 September
@@ -84,6 +83,7 @@ Public Class FrmUnitConfig
             End If
 
         Catch ex As Exception
+            currentYear = Date.Now.Year.ToString
         End Try
     End Sub
     ''' <summary>
@@ -172,10 +172,8 @@ Public Class FrmUnitConfig
 
 
                 ' The budget row was inserted with the id predicted in btnSave. The approver,
-                ' policy, history and transaction rows use this read-back value instead.
-                strSQL = "SELECT MAX(BUDGETID) FROM LIB_ACQBUDGET"
-                cmd.CommandText = strSQL
-                bID = cmd.ExecuteScalar
+                ' policy, history and transaction rows use that same id.
+                bID = CInt(_budget.BUDGETID)
 
 
                 strSQL = "INSERT INTO LIB_ACQAPPROVER(USERID,BUDGETID)"
@@ -308,11 +306,12 @@ Public Class FrmUnitConfig
             Me.Cursor = Cursors.WaitCursor
             trvUnit.Nodes.Clear()
 
-            ' maxUnitID is re-read just before predicting the next id. maxBudgetID is still the
-            ' value read in the constructor. The tree is cleared and rebuilt on every attempt and
-            ' keeps the node even when the insert fails.
+            ' maxUnitID and maxBudgetID are re-read just before predicting the next ids. The tree
+            ' is cleared and rebuilt on every attempt and keeps the node even when the insert
+            ' fails.
             Dim newNode As New TreeNodeCtrl
             GetMaxUnitID()
+            GetMaxBudgetID()
             newNode.Name = CInt(maxUnitID) + 1
             newNode.Text = objPolicy.ReTextToInsert(txtNameTH.Text)
             newNode._unitID = CInt(maxUnitID) + 1
@@ -478,18 +477,19 @@ Public Class FrmUnitConfig
         Try
             Dim pop As New FrmBudgetResourceDialog("add", "", "", "", "", "", "")
             If pop.ShowDialog = Windows.Forms.DialogResult.OK Then
+                ' Both totals are stored as "#,##0.00" text and parsed back with CDbl. For
+                ' example, "1,000.00" plus 250 gives "1,250.00". An empty box counts as 0. The
+                ' totals are computed before the row is added, so a parse failure adds nothing.
+                Dim amountTotal As Double = If(txtAmount.Text = "", 0, CDbl(txtAmount.Text)) + CDbl(pop._Amount)
+                Dim balanceTotal As Double = If(txtBalance.Text = "", 0, CDbl(txtBalance.Text)) + CDbl(pop._Amount)
                 anyData = New String() {"", objPolicy.ReTextToInsert(pop._Name), pop._Amount, pop._BGID}
                 dgvBudgetSource.Rows.Add(anyData)
                 value = CDbl(pop._Amount).ToString("#,##0.00")
-                ' Both totals are stored as "#,##0.00" text and parsed back with CDbl. For
-                ' example, "1,000.00" plus 250 gives "1,250.00". The row is added before the
-                ' totals are updated, so a parse failure leaves the row in the grid with the
-                ' totals unchanged, and the error is swallowed.
-                txtAmount.Text = (CDbl(txtAmount.Text) + CDbl(pop._Amount)).ToString("#,##0.00")
-                txtBalance.Text = (CDbl(txtBalance.Text) + CDbl(pop._Amount)).ToString("#,##0.00")
+                txtAmount.Text = amountTotal.ToString("#,##0.00")
+                txtBalance.Text = balanceTotal.ToString("#,##0.00")
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 
@@ -565,10 +565,10 @@ Public Class FrmUnitConfig
     Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
         Try
             Dim value As String = "0"
-            Dim pop As New FrmBudgetResourceDialog("edit", _Name, _Amount, "", "", "", "")
+            Dim pop As New FrmBudgetResourceDialog("edit", _Name, _Amount, "", "", _BGID, "")
             Dim _row As Integer = dgvBudgetSource.CurrentRow.Index
             If pop.ShowDialog = Windows.Forms.DialogResult.OK Then
-                anyData = New String() {"", objPolicy.ReTextToInsert(pop._Name), pop._Amount}
+                anyData = New String() {"", objPolicy.ReTextToInsert(pop._Name), pop._Amount, pop._BGID}
                 dgvBudgetSource.Rows.RemoveAt(_row)
                 dgvBudgetSource.Rows.Add(anyData)
                 ' After an edit, both totals are rebuilt from every row instead of adjusted, so
