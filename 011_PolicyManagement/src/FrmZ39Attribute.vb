@@ -45,6 +45,7 @@ Public Class FrmZ39Attribute
     Private Sub loadAttribute(ByVal editkey As String)
         Dim idx As Integer = cboAttribute.FindString(editkey)
         cboAttribute.SelectedIndex = idx
+        If cboAttribute.SelectedValue Is Nothing Then Exit Sub
         ' usevalue looks like "0021 Title", so the first four characters give "0021" and CInt
         ' shows it as "21".
         txtCode.Text = CInt(cboAttribute.SelectedValue.ToString.Substring(0, 4)).ToString
@@ -83,13 +84,13 @@ Public Class FrmZ39Attribute
         End If
 
         '-- format --'
-        If Regex.IsMatch(value, "[0-9]") = False Then
+        If Regex.IsMatch(value, "^[0-9]+$") = False Then
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 3, "2") + vbCrLf + getMessage("รหัส รูปแบบไม่ถูกต้อง"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return False
         End If
 
-        '--insert--'
-        If isNew Then
+        '--insert, or edit with a changed type--'
+        If isNew OrElse type <> editkey Then
             If existAttr.ContainsKey(type) Then
                 ' อักษรย่อ นี้มีข้อมูลอยู่แล้ว --'
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 3, "3") + vbCrLf + getMessage("ประเภทการสืบค้น ไม่สามารถซ้ำได้"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
