@@ -313,7 +313,7 @@ Public Class FrmZ39Server
             existAttr.Add(dr("field").ToString, dr("use").ToString)
         Next
 
-        ' Delete is enabled only when the server already has attribute rows.
+        ' Delete starts enabled only when the server already has attribute rows.
         tsbDel.Enabled = (dgvAttribute.Rows.Count > 0)
     End Sub
 
@@ -357,6 +357,7 @@ Public Class FrmZ39Server
             dgvAttribute.Sort(dgvAttribute.Columns("ColType"), System.ComponentModel.ListSortDirection.Ascending)
 
             existAttr.Add(fz.getAttrType, fz.getAttrValue)
+            tsbDel.Enabled = True
         End If
     End Sub
 
@@ -408,7 +409,7 @@ Public Class FrmZ39Server
         Dim strOpacFlag As String = IIf(chkOPAC.Checked, "1", "0").ToString
         ' Keeps only the text before the first space of the selected view item, which is the value
         ' stored as elementset.
-        Dim strEleset As String = cboView.Text.Substring(0, cboView.Text.IndexOf(" "c)).Trim
+        Dim strEleset As String = cboView.Text.Split(" "c)(0).Trim
         Dim strQuery As String = cboQuery.Text.Trim
         Dim strDisp As String = cboDisplay.Text.Trim
         Dim strScheme As String = cboScheme.Text.Trim
