@@ -136,7 +136,7 @@ Public Class FrmZ39TagFilter
         cboTag.DataSource = dt
     End Sub
     Private Sub loadSubfield(tagid As String)
-        strSQL = "select subfield, subfield||' - '||description description from lib_bibsubfield where tagid='" + Replace(tagid, "'", "''") + "' order by tagid"
+        strSQL = "select subfield, subfield||' - '||description description from lib_bibsubfield where tagid='" + Replace(tagid, "'", "''") + "' order by subfield"
         Dim dbE As New DbExecute
         Dim dt As DataTable = dbE.GetRows(strSQL)
         If dt Is Nothing Then
