@@ -131,9 +131,9 @@ Public Class Officer
         Try
             bd = "select o.officerid, o.username, o.password, o.lockflag, o.officerstatus, o.offgrpid,g.offgrpname,g.offgrpdescript,o.memberid,  "
             If BelsaVik.LocalSettings.Default.SysCulture.ToString = "en" Then
-                ' Oracle treats a null in || as empty, so a missing English part leaves only the
-                ' other part.
-                bd += " m.fnameeng || ' ' || m.lnameeng as name "
+                ' For each name part, the English form is used when present and the Thai form
+                ' otherwise.
+                bd += " nvl(m.fnameeng,m.fnamethai) || ' ' || nvl(m.lnameeng,m.lnamethai) as name "
             Else
                 bd += " m.fnamethai || ' ' || m.lnamethai as name "
             End If
