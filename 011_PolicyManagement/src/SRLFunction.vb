@@ -594,8 +594,8 @@ Public Class SRLFunction
             If err <> "" Then
 
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, subId, "1") & ControlChars.CrLf & err, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                Exit Function
             End If
+            Exit Function
         Else
             dt.TableName = "MarcHold"
         End If
@@ -655,6 +655,9 @@ Public Class SRLFunction
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, subId, "1") & ControlChars.CrLf & err, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return Nothing
             End If
+            dt = New DataTable
+            dt.Columns.Add("subfield")
+            dt.Columns.Add("repeatable")
         End If
 
         If data <> "" Then
@@ -1479,6 +1482,7 @@ Public Class SRLFunction
             Catch ex As Exception
                 Err = ex.Message
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, subId, "1") & ControlChars.CrLf & Err, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                dtb.CloseConn()
             End Try
         End If
 
@@ -1843,6 +1847,7 @@ ShowAll:
             For Each M As String In Month.Replace(" ", "").Split("/"c)
 
                 Dim tmpW As Integer = 0
+                StartDay = 1
 reGen:
                 Tmp = ""
                 For Each d As String In Day.Replace(" ", "").Split("/"c)
@@ -1956,8 +1961,10 @@ reGen:
 #Region " Renew "
     Public Sub UpdateLeader(ByVal HoldID As String)
         '------------ Update Leader after Insert and Delete MARC while Accept Holding -----
+        Dim leader As String = genLeader(HoldID)
+        If leader Is Nothing Then Exit Sub
         strSQL = "update LIB_SRLMARCHOLDING " & _
-                 "set leader = '" & genLeader(HoldID) & "' where holdingid='" & HoldID & "'"
+                 "set leader = '" & leader & "' where holdingid='" & HoldID & "'"
         Dim dtb As New DbExecute
         If dtb.OpenConn Then
             Comm = New OracleCommand(strSQL, dtb.Conn)
@@ -1972,7 +1979,7 @@ reGen:
 
     Public Sub UndoCheck(ByVal Chk As String)
         Dim cs() As String
-        Dim sdate As String = CType(systemDate(), String)
+        Dim sdate As String = Format(systemDate(), "yyyyMMdd")
 
         strSQL = "select prevstatusdate, issuetype from LIB_SRLCHECKIN where checkinid=" & Chk
         Dim dtb As New DbExecute
@@ -2084,6 +2091,7 @@ reGen:
         DA = New OracleDataAdapter(strSQL, dtb.Conn)
         ServDS = New DataSet
         DA.Fill(ServDS, "Chk")
+        dtb.CloseConn()
 
         '--------- Get min and max GroupBind Number ---------
         mincheck = CInt(ServDS.Tables("Chk").Compute("min(groupbind)", ""))
@@ -2107,6 +2115,7 @@ reGen:
 
         Loop
         DR.Close()
+        dtb.CloseConn()
 
         '-----------------------------
         If act = ActType.Checkin Then
@@ -2120,6 +2129,7 @@ reGen:
                 If NotCheck = 0 And IsCheck >= BindDelay Then
                     'ตรวจสอบว่าเป็นการเพิ่มซ่อม 29/01/2551
                     Dim ddr As DataRow
+                    Dim skipGroup As Boolean = False
                     For Each ddr In ServDS.Tables("Chk").Select("checkstatus=29 and issuetype in (26,27) and groupbind=" & CStr(i))
                         strSQL = "select itemstatusid as status from LIB_SRLCHECKINITEM a, LIB_ITEM b "
                         strSQL &= "where a.itemid=b.itemid and checkinid=" & ddr("checkinid").ToString
@@ -2131,12 +2141,14 @@ reGen:
                         DR.Read()
                         If DR.HasRows Then
                             If DR("status").ToString <> "1" And DR("status").ToString <> "6" Then
-                                Continue For
+                                skipGroup = True
                             End If
                         End If
                         DR.Close()
+                        If skipGroup Then Exit For
                     Next
 
+                    If skipGroup Then Continue For
                     If IndexFlag <> "0" And cm > 0 Then Continue For
 
                     Rst = 0
