@@ -51,7 +51,7 @@ Public Class SRLVerifyTag
         Dim mc As System.Text.RegularExpressions.MatchCollection = sf.Matches(data)
         Dim listsf As New System.Collections.Generic.List(Of String)
 
-        If dtTag.Select("tagid='" & tag & "'").Length = 0 Then
+        If dtTag.Select("tagid='" & tag.Replace("'", "''") & "'").Length = 0 Then
             ' The message prefix reads 01.formID.section.item, e.g. 01.16.1.1. Section 1 is
             ' Verify, 2 is the holding load and 3 is the indexing load.
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 1, "1") & vbCrLf & _
@@ -60,13 +60,13 @@ Public Class SRLVerifyTag
             Return False
         End If
         ' A blank or whitespace indicator is accepted without a lookup.
-        If Not ind1.Trim = "" AndAlso dtIndicator.Select("tagid='" & tag & "' and indicatorno='1' and indicatorcode='" & ind1 & "'").Length = 0 Then
+        If Not ind1.Trim = "" AndAlso dtIndicator.Select("tagid='" & tag.Replace("'", "''") & "' and indicatorno='1' and indicatorcode='" & ind1.Replace("'", "''") & "'").Length = 0 Then
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 1, "2") & vbCrLf & _
                             BelsaVik.MessageLanguage.getMessage(GetType(SRLVerifyTag), "indicator ตำแหน่งที่ 1 ในขตข้อมูล {0} ไม่ถูกต้อง", _
                                                             tag), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return False
         End If
-        If Not ind2.Trim = "" AndAlso dtIndicator.Select("tagid='" & tag & "' and indicatorno='2' and indicatorcode='" & ind2 & "'").Length = 0 Then
+        If Not ind2.Trim = "" AndAlso dtIndicator.Select("tagid='" & tag.Replace("'", "''") & "' and indicatorno='2' and indicatorcode='" & ind2.Replace("'", "''") & "'").Length = 0 Then
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 1, "2") & vbCrLf & _
                             BelsaVik.MessageLanguage.getMessage(GetType(SRLVerifyTag), "indicator ตำแหน่งที่ 2 ในขตข้อมูล {0} ไม่ถูกต้อง", _
                                                             tag), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -75,7 +75,7 @@ Public Class SRLVerifyTag
         For Each match As Object In mc
             ' Each match is two characters, so +2 is the character right after the code. With $ as
             ' the delimiter, "$a$b" is rejected and "$a Title $b" passes.
-            If Mid(data, InStr(data, match.ToString) + 2, 1) = SubfieldCode Then
+            If Mid(data, CType(match, System.Text.RegularExpressions.Match).Index + 3, 1) = SubfieldCode Then
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 1, "2") & vbCrLf & _
                       BelsaVik.MessageLanguage.getMessage(GetType(SRLVerifyTag), "กรุณาเว้นวรรคระหว่างเขตข้อมูลย่อย"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Return False
