@@ -80,7 +80,10 @@ Public Class UcBudgetSource
 
             If dbExecute1.GetError <> "" Then
                 'Error
+                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", FormID, 2, 1) & vbNewLine & dbExecute1.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Return False
             End If
+            Return True
 
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", FormID, 2, 1) & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -100,6 +103,9 @@ Public Class UcBudgetSource
     End Sub
 
     Private Sub dgvBGSource_DoubleClick(sender As Object, e As EventArgs) Handles dgvBGSource.DoubleClick
+        If dgvBGSource.CurrentRow Is Nothing OrElse dgvBGSource.CurrentRow.IsNewRow Then
+            Exit Sub
+        End If
         Cursor = Cursors.WaitCursor
         Dim objFrm As New PolicyManagement.FrmPOACQBudgetsource(dgvBGSource.CurrentRow.Cells("BGSOURCEID").Value.ToString, 2)
         If objFrm.ShowDialog = Windows.Forms.DialogResult.OK Then
