@@ -78,6 +78,7 @@ Public Class UcCirMailListLoc
     ''' every row.
     ''' </summary>
     Private Sub cboLocation_SelectionChangeCommitted(sender As Object, e As System.EventArgs) Handles cboLocation.SelectionChangeCommitted, cboemailtype.SelectionChangeCommitted
+        If cboLocation.SelectedValue Is Nothing OrElse cboemailtype.SelectedValue Is Nothing Then Exit Sub
         Dim acBranch As String = cboLocation.SelectedValue.ToString()
         Dim acMailType As String = cboemailtype.SelectedValue.ToString
 
@@ -204,7 +205,7 @@ Public Class UcCirMailListLoc
     End Sub
     ''' <summary>
     ''' The order value picks the target combo: 1 is the branch combo, 2 is the mail type combo. Any
-    ''' exception is swallowed, which leaves the combo unbound.
+    ''' exception is reported, and the combo is left unbound.
     ''' </summary>
     Private Sub Load_Search(ByVal type As SearchType, ByVal order As Integer)
         Try
@@ -235,6 +236,7 @@ Public Class UcCirMailListLoc
             End Select
 
         Catch ex As Exception
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", FormID, 4, "1") & ControlChars.NewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 End Class
