@@ -117,9 +117,16 @@ Public Class UcPOCirPatron
     ''' <summary>
     ''' radioButton Location
     ''' </summary>
-    Private Sub rdb12_MouseCaptureChanged(sender As Object, e As System.EventArgs) Handles rdb12.MouseCaptureChanged
-        Call Load_Search(POType.location)
-        Call Load_PatronPolicy(POType.location)
+    Private Sub rdb12_MouseCaptureChanged(sender As Object, e As System.EventArgs) Handles rdb12.CheckedChanged
+        ' The designer checks rdb12 before the grid has its columns; the Load event fills the page.
+        If Not rdb12.IsHandleCreated Then Exit Sub
+        If rdb12.Checked Then
+            Call Load_Search(POType.location)
+            Call Load_PatronPolicy(POType.location)
+        ElseIf rdb13.Checked Then
+            Call Load_Search(POType.pttype)
+            Call Load_PatronPolicy(POType.pttype)
+        End If
     End Sub
 
     ''' <summary>
@@ -134,6 +141,7 @@ Public Class UcPOCirPatron
     ''' combobox กรอง
     ''' </summary>
     Private Sub cmb1_SelectionChangeCommitted(sender As Object, e As System.EventArgs) Handles cmb1.SelectionChangeCommitted
+        pageNo = 1
         If rdb12.Checked = True Then
             Call Load_PatronPolicy(POType.location, cmb1.SelectedValue.ToString)
         End If
@@ -182,7 +190,9 @@ Public Class UcPOCirPatron
     Private Sub tsbDelAll_Click(sender As Object, e As System.EventArgs) Handles tsbDelAll.Click
         Try
             'ยืนยันการลบ 
-            If MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "ยืนยันการลบข้อมูล จำนวน {0} รายการ หรือไม่", {dtPTpolicy.Rows.Count}), "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+            Dim DbExec As New DbExecute
+            Dim intCntAll As Integer = CInt(DbExec.GetResult("select count(*) from lib_ptdefinition"))
+            If MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "ยืนยันการลบข้อมูล จำนวน {0} รายการ หรือไม่", {intCntAll}), "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 If DelAll_Patron() Then
                     MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "ลบข้อมูลเรียบร้อยแล้ว"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Call Load_PatronPolicy(POType.location)
@@ -191,7 +201,7 @@ Public Class UcPOCirPatron
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -247,14 +257,24 @@ Public Class UcPOCirPatron
             strSQL = "select count(*) from lib_location l, lib_pttype p, lib_ptdefinition d"
             strSQL &= " where d.locationid = l.locationid"
             strSQL &= " and d.pttypeid = p.pttypeid"
+            Dim countParam As New List(Of SQLParam)
+            If keyword <> "" And order = POType.location Then
+                strSQL &= " and d.locationid = :locationid"
+                countParam.Add(New BelsaVik.Database.SQLParam(":locationid", keyword, OracleDbType.Varchar2, 100))
+            End If
+            If keyword <> "" And order = POType.pttype Then
+                strSQL &= " and d.pttypeid = :pttypeid"
+                countParam.Add(New BelsaVik.Database.SQLParam(":pttypeid", keyword, OracleDbType.Varchar2, 100))
+            End If
 
             'ค้นหาจำนวนเรคอร์ดทั้งหมด
-            totalRecord = DbExecute.GetResult(strSQL)
+            Dim dtCount As DataTable = DbExecute.GetRows(strSQL, countParam.ToArray)
             'ตรวจสอบการค้นหา
             If DbExecute.GetError <> "" Then
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", {"01", FormID, 1, "1"}) & vbCrLf & DbExecute.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return Nothing
             End If
+            totalRecord = CInt(dtCount.Rows(0)(0))
 
             ' The rule columns come back under their upper-case Oracle names, for example
             ' FINESTATUS and MAXBIBHOLD, and the loop below reads them by those names.
@@ -584,7 +604,11 @@ Public Class UcPOCirPatron
                 pageNo = pageMax
         End Select
 
-        Call Load_PatronPolicy(POType.location)
+        If rdb13.Checked Then
+            Call Load_PatronPolicy(POType.pttype, Convert.ToString(cmb1.SelectedValue))
+        Else
+            Call Load_PatronPolicy(POType.location, Convert.ToString(cmb1.SelectedValue))
+        End If
 
     End Sub
 
