@@ -91,7 +91,7 @@ Public Class UcSMTPsetting
 
                     ' The user name is also the first recipient. The Send to address is added as a
                     ' second one below.
-                    Dim message As New System.Net.Mail.MailMessage(New System.Net.Mail.MailAddress(txtusername.Text), New System.Net.Mail.MailAddress(txtusername.Text))
+                    Using message As New System.Net.Mail.MailMessage(New System.Net.Mail.MailAddress(txtusername.Text), New System.Net.Mail.MailAddress(txtusername.Text))
                     Dim client As System.Net.Mail.SmtpClient
 
                     With message
@@ -102,6 +102,7 @@ Public Class UcSMTPsetting
                     End With
 
                     client = New System.Net.Mail.SmtpClient(txtsmtp.Text.Trim)
+                    Using client
                     ' A non-numeric port makes CInt throw, and the catch reports it as a failed
                     ' send.
                     client.Port = CInt(txtport.Text.Trim)
@@ -114,6 +115,8 @@ Public Class UcSMTPsetting
                         client.EnableSsl = False
                     End If
                     client.Send(message)
+                    End Using
+                    End Using
 
                     Me.Cursor = Cursors.Default
                     MessageBox.Show("ส่งอีเมลสำเร็จ")
