@@ -47,6 +47,7 @@ Public NotInheritable Class Usc006MuAccompany
                 MessageBox.Show(msg, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Return
             End If
+            Return
         End If
 
         For Each datarow In dt.Rows
@@ -68,6 +69,12 @@ Public NotInheritable Class Usc006MuAccompany
             ' With CheckOnClick the selected item is the one just checked, so this undoes the
             ' seventh pick.
             chk07_12mu.SetItemChecked(chk07_12mu.SelectedIndex, False)
+        End If
+    End Sub
+
+    Private Sub chk07_12mu_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles chk07_12mu.KeyUp
+        If e.KeyCode = System.Windows.Forms.Keys.Space Then
+            chk07_12mu_MouseUp(sender, Nothing)
         End If
     End Sub
 
