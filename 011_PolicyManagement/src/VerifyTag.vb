@@ -42,7 +42,7 @@ Public Class VerifyTag
 
         Dim subfieldErr As New List(Of String)
 
-        If dtTag.Select("tagid='" & tag & "'").Length = 0 Then
+        If dtTag.Select("tagid='" & QuoteValue(tag) & "'").Length = 0 Then
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 1, "1") + vbCrLf + _
                             MessageLanguage.getMessage(Me.GetType, "เขตข้อมูล {0} ไม่ได้กำหนดให้ใช้ในระบบ", tag), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return False
@@ -54,13 +54,13 @@ Public Class VerifyTag
 
         ' A blank indicator is accepted without lookup. Only a non-blank one must exist for that
         ' position.
-        If ind1.Trim <> "" AndAlso dtIndicator.Select("tagid='" & tag & "' and indicatorno='1' and indicatorcode='" & ind1 & "'").Length = 0 Then
+        If ind1.Trim <> "" AndAlso dtIndicator.Select("tagid='" & QuoteValue(tag) & "' and indicatorno='1' and indicatorcode='" & QuoteValue(ind1) & "'").Length = 0 Then
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 1, "2") + vbCrLf + _
                             MessageLanguage.getMessage(Me.GetType, "indicator ตำแหน่งที่ 1 ในขตข้อมูล {0} ไม่ถูกต้อง", tag), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return False
         End If
 
-        If ind2.Trim <> "" AndAlso dtIndicator.Select("tagid='" & tag & "' and indicatorno='2' and indicatorcode='" & ind2 & "'").Length = 0 Then
+        If ind2.Trim <> "" AndAlso dtIndicator.Select("tagid='" & QuoteValue(tag) & "' and indicatorno='2' and indicatorcode='" & QuoteValue(ind2) & "'").Length = 0 Then
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 1, "3") + vbCrLf + _
                             MessageLanguage.getMessage(Me.GetType, "indicator ตำแหน่งที่ 2 ในขตข้อมูล {0} ไม่ถูกต้อง", tag), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return False
@@ -71,7 +71,7 @@ Public Class VerifyTag
         Dim arr() As String = data.Split(SubfieldCode)
         For Each str As String In arr
             If str.Trim.Length = 0 Then Continue For
-            If dtSubfield.Select("tagid='" & tag & "' and subfield='" & str.Substring(0, 1) & "'").Length = 0 Then
+            If dtSubfield.Select("tagid='" & QuoteValue(tag) & "' and subfield='" & QuoteValue(str.Substring(0, 1)) & "'").Length = 0 Then
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 1, "5") + vbCrLf + _
                                 MessageLanguage.getMessage(Me.GetType, "เขตข้อมูลย่อย {0} ในเขตข้อมูล {1} ไม่ได้กำหนดให้ใช้ในระบบ", str.Substring(0, 1), tag), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return False
@@ -85,7 +85,7 @@ Public Class VerifyTag
             ' subfieldErr holds the codes seen so far in this field. A second occurrence passes
             ' only when the subfield is marked repeatable.
             If subfieldErr.Contains(str.Substring(0, 1)) Then
-                If dtSubfield.Select("tagid='" & tag & "' and subfield='" & str.Substring(0, 1) & "' and repeatable=true").Length = 0 Then
+                If dtSubfield.Select("tagid='" & QuoteValue(tag) & "' and subfield='" & QuoteValue(str.Substring(0, 1)) & "' and repeatable=true").Length = 0 Then
                     MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 1, "7") + vbCrLf + _
                                     MessageLanguage.getMessage(Me.GetType, "เขตข้อมูลย่อย {0} ในเขตข้อมูล {1} ไม่สามารถซ้ำได้", str.Substring(0, 1), tag), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Return False
@@ -105,6 +105,10 @@ Public Class VerifyTag
     ''' </summary>
     Public Function isRepeatableTag(tagid As String) As Boolean
         Return dtTag.Select("tagid='" & tagid & "' and repeatable=true").Length > 0
+    End Function
+
+    Private Function QuoteValue(value As String) As String
+        Return If(value, "").Replace("'", "''")
     End Function
 
 End Class
