@@ -94,15 +94,15 @@ Public Class cirfunc
         Dim sql As String = ""
         Try
             sql = "select locationid, locationnamethai, smtp ,"
-            ' '[^;]+' matches only non-empty runs, so an empty field takes no position. For
-            ' '25;True;;;False;' the third match is 'False', and pwd and ssl come back NULL. The
+            ' '([^;]*)(;|$)' matches empty fields too, so each field keeps its position. For
+            ' '25;True;;;False;' username and pwd come back NULL and ssl is 'False'. The
             ' field order here must match what both updateSMTPsetting overloads write:
             ' port;authen;username;password;ssl.
-            sql += " regexp_substr(sendmailauth, '[^;]+', 1, 1) as port,"
-            sql += " regexp_substr(sendmailauth, '[^;]+', 1, 2) as authen,"
-            sql += " regexp_substr(sendmailauth, '[^;]+', 1, 3) as username, "
-            sql += " regexp_substr(sendmailauth, '[^;]+', 1, 4) as pwd ,"
-            sql += " regexp_substr(sendmailauth, '[^;]+', 1, 5) as ssl "
+            sql += " regexp_substr(sendmailauth, '([^;]*)(;|$)', 1, 1, NULL, 1) as port,"
+            sql += " regexp_substr(sendmailauth, '([^;]*)(;|$)', 1, 2, NULL, 1) as authen,"
+            sql += " regexp_substr(sendmailauth, '([^;]*)(;|$)', 1, 3, NULL, 1) as username, "
+            sql += " regexp_substr(sendmailauth, '([^;]*)(;|$)', 1, 4, NULL, 1) as pwd ,"
+            sql += " regexp_substr(sendmailauth, '([^;]*)(;|$)', 1, 5, NULL, 1) as ssl "
             sql += " from lib_location where locationstatus = 1 And locationid <> 99 "
             If locationid <> "" Then
                 sql += " And locationid = :locationid"
