@@ -186,8 +186,10 @@ Public Class FrmHoliday
             End If
             '--Newduedate
         End With
-        ' This runs after the save whether the transaction committed or rolled back.
-        CirEditDuedate(HolDate, AddLocation)
+        ' This runs only after the save has committed.
+        If Me.DialogResult = Windows.Forms.DialogResult.OK Then
+            CirEditDuedate(HolDate, AddLocation)
+        End If
     End Sub
     Private Sub UpdateHoliday()
         Dim linenum As Integer = 3
@@ -343,7 +345,7 @@ Public Class FrmHoliday
                 End Try
             End If
         End With
-        CirEditDuedate(HolDate, unionLocation)
+        CirEditDuedate(newHolDate, unionLocation)
     End Sub
     Private Sub load_location()
         Dim linenum As Integer = 4
