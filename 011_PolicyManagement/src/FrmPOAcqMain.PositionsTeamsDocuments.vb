@@ -135,8 +135,14 @@ Partial Public Class FrmPOAcqMain
             Dim dt As New DataTable
             strSQL = "select * from lib_acqexaminteam order by defaultflag desc"
             dt = (objDB.GetRows(strSQL))
-            ' The grid is cleared only when rows come back, so an empty result leaves the earlier
-            ' rows on screen.
+            ' The grid is cleared before the result is read, so an empty result leaves it empty.
+            dgvExaimeTeam.Rows.Clear()
+            If dt Is Nothing Then
+                If objDB.GetError <> "" Then
+                    MessageBox.Show(objDB.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End If
+                Exit Sub
+            End If
             If dt.Rows.Count > 0 Then
                 dt.Columns.Add("default", GetType(String))
                 dt.Columns.Add("status", GetType(String))
@@ -199,7 +205,8 @@ Partial Public Class FrmPOAcqMain
         Dim Param() As SQLParam = {New SQLParam(":teamid", teamid, , 100)}
         dt = objDB.GetRows(strSQL, Param)
 
-        ' An empty team leaves the previous team's members in the grid.
+        ' The grid is cleared first, so an empty team shows no members.
+        dgvExamineInTeam.Rows.Clear()
         If dt.Rows.Count > 0 Then
             With dt
                 dgvExamineInTeam.Rows.Clear()
@@ -448,9 +455,6 @@ Partial Public Class FrmPOAcqMain
 
             Dim objDB As New DbExecute
             Dim dt As DataTable = objDB.GetRows(strSQL, Param)
-            ' Rows with a doctype other than 1 or 2 keep a null typename and show an empty type
-            ' cell.
-            dt.Columns.Add("typename", GetType(String))
 
             If dt Is Nothing Then
                 If objDB.GetError <> "" Then
@@ -458,6 +462,9 @@ Partial Public Class FrmPOAcqMain
                     MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", 5, functionID.fn_Load_Document, "1") & objDB.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             Else
+                ' Rows with a doctype other than 1 or 2 keep a null typename and show an empty type
+                ' cell.
+                dt.Columns.Add("typename", GetType(String))
                 If dt.Rows.Count > 0 Then
                     Me.dgvDocList.Rows.Clear()
                     With dt
@@ -491,7 +498,7 @@ Partial Public Class FrmPOAcqMain
     End Sub
     ''' <summary>
     ''' This looks up the template by docid and LibConfig.LocationID, not by the location chosen in
-    ''' the combo. If no row matches, the text boxes keep whatever they showed before.
+    ''' the combo. If no row matches, the text boxes are cleared.
     ''' </summary>
     Private Sub CurrentDocument(ByVal docid As Integer)
 
@@ -525,7 +532,16 @@ Partial Public Class FrmPOAcqMain
                     txtFax.Text = .Item("fax").ToString
                     lblDescription.Text = Regex.Replace(.Item("description").ToString, "<[^>]*>", ControlChars.NewLine)
                 End With
-
+            Else
+                txtDocName.Text = ""
+                txtSubject.Text = ""
+                txtPatron.Text = ""
+                txtPosition.Text = ""
+                txtbody.Text = ""
+                txtfooter.Text = ""
+                txtTel.Text = ""
+                txtFax.Text = ""
+                lblDescription.Text = ""
             End If
         End If
     End Sub
