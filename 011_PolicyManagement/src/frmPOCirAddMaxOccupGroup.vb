@@ -630,8 +630,9 @@ Public Class FrmPOCirAddMaxOccupGroup
                                                 cmd.CommandText = strSqlItemclass
                                                 strSQL = strSqlItemclass
                                                 Dim dt As New DataTable
-                                                Dim adap As New OracleDataAdapter(cmd)
-                                                adap.Fill(dt)
+                                                Using adap As New OracleDataAdapter(cmd)
+                                                    adap.Fill(dt)
+                                                End Using
                                                 ' Each item class in the group gets its own
                                                 ' lib_ptpolicy MERGE. The parameters again follow
                                                 ' the placeholder order of strSqlUpdItem. A group
@@ -655,9 +656,14 @@ Public Class FrmPOCirAddMaxOccupGroup
                                                 tran.Commit()
                                             Catch ex As Exception
                                                 ' Only this combination is undone. The loop then
-                                                ' goes on with the next one, and bRes is not changed
+                                                ' goes on with the next one, and bRes is set to False
                                                 ' here.
                                                 tran.Rollback()
+                                                bRes = False
+                                                MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                                            Finally
+                                                tran.Dispose()
+                                                cmd.Dispose()
                                             End Try
                                         End If
                                     Next
