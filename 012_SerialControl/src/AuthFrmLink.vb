@@ -13,8 +13,8 @@ Public NotInheritable Class AuthFrmLink
     Dim AuthType, AuthTag, BibTag, AuthorityID As String
     Dim Word_Lang As String = "en"
     ''' <summary>
-    ''' Starts as "0" so OK can proceed before any row is clicked. Only a cell click refreshes it;
-    ''' double click and Bind_Result leave it as it was.
+    ''' Starts as "0" so OK can proceed before any row is clicked. A cell click and Bind_Result
+    ''' refresh it; double click leaves it as it was.
     ''' </summary>
     Dim SeeStatus As String = "0"
     ''' <summary>
@@ -130,6 +130,7 @@ Public NotInheritable Class AuthFrmLink
         dgvSearchAuth.CurrentRow.Selected = True
         Return_Auth_Data = txtSearchAuth.Text
         Return_Auth_ID = auth_id
+        AuthStatus = dgvSearchAuth.CurrentRow.Cells("ColAuthStatus").Value.ToString
     End Sub
     ''' <summary>
     ''' Builds the group title as "type name : tag detail". It reads the first row of each lookup,
@@ -176,7 +177,7 @@ Public NotInheritable Class AuthFrmLink
     ''' Rebuilds a delimited heading into canonical form. Every delimiter becomes Subfieldcode, and
     ''' each subfield keeps its code character but uppercases the first character of its content. A
     ''' final period on the last subfield is dropped. Text before the first delimiter is discarded.
-    ''' Each subfield needs at least two characters, or Substring throws. For example, with
+    ''' Subfields shorter than two characters are skipped. For example, with
     ''' Subfieldcode "$", "|asmith|djohn." becomes "$aSmith$dJohn".
     ''' </summary>
     Private Function Check_Format(ByVal check_auth_content As String) As String
@@ -187,6 +188,7 @@ Public NotInheritable Class AuthFrmLink
         Dim status As String = ""
         ' Starts at 1 because element 0 is whatever preceded the first delimiter.
         For i As Integer = 1 To SubfieldcodeTh.Length - 1
+            If SubfieldcodeTh(i).Length < 2 Then Continue For
             Dim subcode As String = SubfieldcodeTh(i).Substring(1, 1).ToUpper.ToString
             Dim content As String = SubfieldcodeTh(i).Substring(2).ToString
             If i = SubfieldcodeTh.Length - 1 Then
@@ -395,6 +397,7 @@ Public NotInheritable Class AuthFrmLink
             Next
             Return_Auth_Data = dgvSearchAuth.Rows(0).Cells("ColRealContent").Value.ToString
             Return_Auth_ID = dgvSearchAuth.Rows(0).Cells("ColAuthID").Value.ToString
+            SeeStatus = dgvSearchAuth.Rows(0).Cells("ColSeeStatus").Value.ToString
             AuthStatus = dgvSearchAuth.CurrentRow.Cells("ColAuthStatus").Value.ToString
             Dim fntStrike As New Font("Courier New", 12, FontStyle.Strikeout, GraphicsUnit.Point, 0)
             Dim fntStrike2 As New Font(Font, FontStyle.Strikeout)
@@ -495,6 +498,7 @@ Public NotInheritable Class AuthFrmLink
         Dim db As New DbExecute
         ' Captured before the column check, so OK always acts on the last clicked row, including
         ' expanded reference rows.
+        If dgvSearchAuth.CurrentRow Is Nothing Then Exit Sub
         SeeStatus = dgvSearchAuth.CurrentRow.Cells("ColSeeStatus").Value.ToString
         AuthStatus = dgvSearchAuth.CurrentRow.Cells("ColAuthStatus").Value.ToString
         Return_Auth_Data = dgvSearchAuth.CurrentRow.Cells("ColRealContent").Value.ToString
@@ -506,6 +510,7 @@ Public NotInheritable Class AuthFrmLink
             ' order, and later groups sit above earlier ones. Inserting below leaves CurrentRow on
             ' the clicked row, so the checks that follow still read that row.
             Case 6 'รายการ
+                If dgvSearchAuth.CurrentRow.Cells(6).Tag IsNot Nothing Then Exit Select
                 Dim row As Integer = dgvSearchAuth.CurrentRow.Index
                 If dgvSearchAuth.CurrentRow.Cells("ColSeeAlsoStatus").Value.ToString = "1" Then
                     'ถ้าเป็นรายการที่มีการโยง
@@ -601,8 +606,9 @@ Public NotInheritable Class AuthFrmLink
                     Next
                 End If
                 ' Hides the link text once expanded. The expansion itself is keyed on the status
-                ' cells, not on this text.
+                ' cells, not on this text; the cell's Tag marks the row as already expanded.
                 dgvSearchAuth.CurrentRow.Cells(6).Value = ""
+                dgvSearchAuth.CurrentRow.Cells(6).Tag = "1"
             Case Else
                 Return_Auth_Data = dgvSearchAuth.CurrentRow.Cells("ColRealContent").Value.ToString
                 Return_Auth_ID = dgvSearchAuth.CurrentRow.Cells("ColAuthID").Value.ToString
