@@ -342,6 +342,7 @@ Public NotInheritable Class AuthFrmUCLink
         Next
 
         '--------------------------------------------------------- คำนวณจำนวนแถว
+        If index = 0 Then Exit Sub
         Dim r As Integer = dt_bk_shelve.Rows.Count / index
 
         For i = 1 To r
@@ -494,7 +495,7 @@ Public NotInheritable Class AuthFrmUCLink
                     Dr.Close()
                 End If
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
             'กรณีที่หัวเรื่องนั้น ๆ เปนค าท้ิง ดึงหัวเรื่องที่ใช้แทนเอามาแสดง
@@ -622,9 +623,9 @@ Public NotInheritable Class AuthFrmUCLink
                     Dr.Close()
                 End If
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
-
+            re.CloseConn(Conn)
         End If
 
         Return id
@@ -872,6 +873,7 @@ Public NotInheritable Class AuthFrmUCLink
         Dim re As New DbExecute
         dgvSearchAuth.Rows.Clear()
         Convert_Content()
+        If txtSearchAuth.Text = "" Then Exit Sub
 
         Select Case SourceFlag
             Case "local"
@@ -945,6 +947,11 @@ Public NotInheritable Class AuthFrmUCLink
                     txtSearchAuth.Text = subfield_str
 
                 Case "$", "|", "\", "^" '------กรณีที่ User พิมพ์แทน subfield code ทั้ง 4 
+                    If txtSearchAuth.Text.Length < 3 Then
+                        MessageBox.Show("กรุณากรอกคำค้น", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        txtSearchAuth.Text = ""
+                        Exit Sub
+                    End If
                     content_str = txtSearchAuth.Text.Substring(2, 1).ToUpper.ToString & txtSearchAuth.Text.Substring(3).ToString
                     subfield_str = Me.SubfieldCode & txtSearchAuth.Text.Substring(1, 1).ToString & content_str
                     txtSearchAuth.Text = subfield_str
