@@ -122,6 +122,7 @@ Public Class CheckinCell
         Dim db As DbExecute
         db = New DbExecute
         db.OpenConn()
+        Try
         '1.create command
         Comm = New OracleCommand(strSQL, db.Conn)
         ' Parameters bind by name, not by their position in the SQL.
@@ -137,7 +138,10 @@ Public Class CheckinCell
 
         ' The subfield is already copied to a string, so closing the connection here does not lose
         ' it.
-        db.CloseConn()
+        Finally
+            If Comm IsNot Nothing Then Comm.Dispose()
+            db.CloseConn()
+        End Try
 
         '| Chro= ค่าตกสำรวจตามค่าที่ใส่เพื่อแสดง
         Select Case temp.Item("ch1").ToString
@@ -157,26 +161,29 @@ Public Class CheckinCell
         Select Case temp.Item("ch2").ToString
             Case "0"
             Case Else
+                Chros &= "  "
                 If subf.IndexOf(ChrW(31) & "j") <> -1 Then
                     ' Levels after the first are prefixed with two spaces even when earlier levels
                     ' were skipped, so the text can start with spaces.
-                    Chros &= "  " & FC.subSymbol(FC.SplitSubF(subf, "j", 2)).Replace("(", "").Replace(")", "")
+                    Chros &= FC.subSymbol(FC.SplitSubF(subf, "j", 2)).Replace("(", "").Replace(")", "")
                 End If
                 Chros &= temp.Item("ch2").ToString
         End Select
         Select Case temp.Item("ch3").ToString
             Case "0"
             Case Else
+                Chros &= "  "
                 If subf.IndexOf(ChrW(31) & "k") <> -1 Then
-                    Chros &= "  " & FC.subSymbol(FC.SplitSubF(subf, "k", 2)).Replace("(", "").Replace(")", "")
+                    Chros &= FC.subSymbol(FC.SplitSubF(subf, "k", 2)).Replace("(", "").Replace(")", "")
                 End If
                 Chros &= temp.Item("ch3").ToString
         End Select
         Select Case temp.Item("ch4").ToString
             Case "0"
             Case Else
+                Chros &= "  "
                 If subf.IndexOf(ChrW(31) & "l") <> -1 Then
-                    Chros &= "  " & FC.subSymbol(FC.SplitSubF(subf, "l", 2)).Replace("(", "").Replace(")", "")
+                    Chros &= FC.subSymbol(FC.SplitSubF(subf, "l", 2)).Replace("(", "").Replace(")", "")
                 End If
                 Chros &= temp.Item("ch4").ToString
         End Select
@@ -197,40 +204,45 @@ Public Class CheckinCell
         Select Case temp.Item("en2").ToString
             Case "0"
             Case Else
+                Enums &= "  "
                 If subf.IndexOf(ChrW(31) & "b") <> -1 Then
-                    Enums &= "  " & FC.subSymbol(FC.SplitSubF(subf, "b", 2)).Replace("(", "").Replace(")", "")
+                    Enums &= FC.subSymbol(FC.SplitSubF(subf, "b", 2)).Replace("(", "").Replace(")", "")
                 End If
                 Enums &= temp.Item("en2").ToString
         End Select
         Select Case temp.Item("en3").ToString
             Case "0"
             Case Else
+                Enums &= "  "
                 If subf.IndexOf(ChrW(31) & "c") <> -1 Then
-                    Enums &= "  " & FC.subSymbol(FC.SplitSubF(subf, "c", 2)).Replace("(", "").Replace(")", "")
+                    Enums &= FC.subSymbol(FC.SplitSubF(subf, "c", 2)).Replace("(", "").Replace(")", "")
                 End If
                 Enums &= temp.Item("en3").ToString
         End Select
         Select Case temp.Item("en4").ToString
             Case "0"
             Case Else
+                Enums &= "  "
                 If subf.IndexOf(ChrW(31) & "d") <> -1 Then
-                    Enums &= "  " & FC.subSymbol(FC.SplitSubF(subf, "d", 2)).Replace("(", "").Replace(")", "")
+                    Enums &= FC.subSymbol(FC.SplitSubF(subf, "d", 2)).Replace("(", "").Replace(")", "")
                 End If
                 Enums &= temp.Item("en4").ToString
         End Select
         Select Case temp.Item("en5").ToString
             Case "0"
             Case Else
+                Enums &= "  "
                 If subf.IndexOf(ChrW(31) & "e") <> -1 Then
-                    Enums &= "  " & FC.subSymbol(FC.SplitSubF(subf, "e", 2)).Replace("(", "").Replace(")", "")
+                    Enums &= FC.subSymbol(FC.SplitSubF(subf, "e", 2)).Replace("(", "").Replace(")", "")
                 End If
                 Enums &= temp.Item("en5").ToString
         End Select
         Select Case temp.Item("en6").ToString
             Case "0"
             Case Else
+                Enums &= "  "
                 If subf.IndexOf(ChrW(31) & "f") <> -1 Then
-                    Enums &= "  " & FC.subSymbol(FC.SplitSubF(subf, "f", 2)).Replace("(", "").Replace(")", "")
+                    Enums &= FC.subSymbol(FC.SplitSubF(subf, "f", 2)).Replace("(", "").Replace(")", "")
                 End If
                 Enums &= temp.Item("en6").ToString
         End Select
