@@ -301,6 +301,7 @@ Public Class CheckinPage
         ChkList = ""
         ChkIssue = ""
         ChkStatus = ""
+        NoChk = 0
         dtgCheck.EndEdit()
         For Each row As DataGridViewRow In dtgCheck.Rows
             If CType(row.Cells("ColCID").Value, Boolean) = True Then
@@ -471,7 +472,7 @@ Public Class CheckinPage
         Dim txt As String = vbCrLf
         Dim BibID As String = ""
 
-        If dtgCheck.Columns(e.ColumnIndex).Name = "ColNote" Then
+        If e.ColumnIndex >= 0 AndAlso dtgCheck.Columns(e.ColumnIndex).Name = "ColNote" Then
 
             rowNote = dtgCheck.CurrentRow
 
@@ -565,7 +566,7 @@ Public Class CheckinPage
             End If
         End If
 
-        If dtgCheck.Columns(e.ColumnIndex).Name = "ColUpload" Then
+        If e.ColumnIndex >= 0 AndAlso dtgCheck.Columns(e.ColumnIndex).Name = "ColUpload" Then
 
             Dim row As DataGridViewRow = dtgCheck.CurrentRow
 
