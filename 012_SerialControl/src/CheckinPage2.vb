@@ -145,7 +145,7 @@ Public Class CheckinPage2
         Dim R As DataRow
 
         Try
-            Srl.ReadXml(strPath & "\Srl\SrlRowColor.xml")
+            Srl.ReadXml(strPath & "\SerialControl\SrlRowColor.xml")
             ' Only the first row of the first table is read; a missing column or bad colour string
             ' goes to the Catch.
             R = Srl.Tables(0).Rows(0)
