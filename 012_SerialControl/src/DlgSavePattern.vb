@@ -46,6 +46,7 @@ Public Class DlgSavePattern
             Dim db As New DbExecute
             Dim objcmd As OracleCommand
             db.OpenConn()
+            Try
             strSQL = "select count(tmpid) "
             strSQL += "from lib_srltemplate "
             strSQL += "where tmpname=:tmpname"
@@ -68,14 +69,15 @@ Public Class DlgSavePattern
                 objcmd.Parameters.Add(New OracleParameter("indicator1", _i1))
                 objcmd.Parameters.Add(New OracleParameter("indicator2", _i2))
                 objcmd.ExecuteNonQuery()
-                db.CloseConn()
             Else
                 ' The dialog stays open on rejection, so the user can enter another name.
-                db.CloseConn()
                 Me.Label3.Visible = True
                 Me.Label3.Text = getMessage("ชื่อนี้มีอยู่แล้ว ไม่สามารถบันทึกได้")
                 Exit Sub
             End If
+            Finally
+                db.CloseConn()
+            End Try
         Else
             Me.Label3.Visible = True
             Me.Label3.Text = getMessage("กรุณาใส่ชื่อ pattern template ที่ต้องการบันทึก")
