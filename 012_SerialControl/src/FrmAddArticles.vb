@@ -306,6 +306,7 @@ Public Class FrmAddArticles
                         ' on an error.
                         LoadAllidx()
                     End Try
+                    MessageBox.Show(getMessage("ลบรายการบทความเรียบร้อยแล้ว"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
             Else
                 ' Declining one article clears every check mark in the grid, not only the one for
@@ -314,7 +315,6 @@ Public Class FrmAddArticles
                     rowA.Cells("ColArtChk").Value = False
                 Next
             End If
-            MessageBox.Show(getMessage("ลบรายการบทความเรียบร้อยแล้ว"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Dim editorJmarcId As String = _WsEditor.GetJmarcid()
             Dim Title As String = _WsEditor.GetTitle
             Dim holdid As String = _WsEditor.Getholdid
@@ -328,6 +328,7 @@ Public Class FrmAddArticles
                 EditData = New UscArticleEditor(_ckid, "j########", Title, holdid, unit, issn, OpenBibMode.Eadd)
                 EditData.Dock = DockStyle.Fill
                 T1.Controls.Add(EditData)
+                _WsEditor = EditData
                 '---------------
                 TabCtArt.SelectedIndex = 0
             End If
@@ -354,7 +355,7 @@ Public Class FrmAddArticles
         If (result = "") AndAlso (db.GetError() <> "") Then
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "00", formID, 8, "1") & vbNewLine & db.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
-        Else
+        ElseIf result <> "" Then
             ' The query joins url and download with "|", so index 0 is the path used to list
             ' server files and index 1 is the base used to build image URLs.
             picPath = result.Split("|")(0)
@@ -560,7 +561,7 @@ Public Class FrmAddArticles
                                     Exit Sub
                                 Finally
                                     db.CloseConn()
-                                    Me.Close()
+                                    e.Cancel = False
                                 End Try
                                 Exit Sub
                             End If
