@@ -31,6 +31,7 @@ Public Class FrmAddNote
         strSQL &= "where checkinid in (" & String.Join(",", names) & ") order by checkinid"
         Dim ObjDB As New DbExecute
         ObjDB.OpenConn()
+        Try
         Dim cmdCheckin As New OracleCommand(strSQL, ObjDB.Conn)
         For i As Integer = 0 To ids.Length - 1
             ' Spaces and single quotes around each id are stripped, so quoted and plain lists
@@ -39,7 +40,9 @@ Public Class FrmAddNote
         Next
         da = New OracleDataAdapter(cmdCheckin)
         da.Fill(ds, "CkBind")
+        Finally
         ObjDB.CloseConn()
+        End Try
     End Sub
     Private Sub addNote()
         loaddata()
@@ -50,12 +53,15 @@ Public Class FrmAddNote
             strSQL &= "where bindid=:bindid and holdingid=:holdingid"
             Dim ObjDB1 As New DbExecute
             ObjDB1.OpenConn()
+            Try
             Comm = New OracleCommand(strSQL, ObjDB1.Conn)
             Comm.Parameters.Add(New OracleParameter("note", TxtNote.Text))
             Comm.Parameters.Add(New OracleParameter("bindid", R_CKB("bindid").ToString))
             Comm.Parameters.Add(New OracleParameter("holdingid", R_CKB("holdingid").ToString))
             Comm.ExecuteNonQuery()
+            Finally
             ObjDB1.CloseConn()
+            End Try
         Next
         MessageBox.Show(getMessage("บันทึกข้อมูลเรียบร้อยแล้ว", "", MessageBoxButtons.OK, MessageBoxIcon.Information))
         ' 1 is DialogResult.OK.
