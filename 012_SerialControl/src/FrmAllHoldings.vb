@@ -67,7 +67,7 @@ Public Class FrmAllHoldings
         ' identical. Cell 3 is ColSts and cell 1 is ColHoldid, following the designer's column
         ' order.
         If CStr(dgvLhold.CurrentRow.Cells(3).Value) = "ถูกลบ" Then
-            MessageBox.Show(getMessage("ไม่สามารถแสดงระเบียนได้ เนื่องจากมีสถานะเป็นถูกลบ", {"", MessageBoxButtons.OK, MessageBoxIcon.Warning}))
+            MessageBox.Show(getMessage("ไม่สามารถแสดงระเบียนได้ เนื่องจากมีสถานะเป็นถูกลบ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If
 
@@ -80,7 +80,7 @@ Public Class FrmAllHoldings
         If dgvLhold.CurrentRow Is Nothing Then Exit Sub
 
         If CStr(dgvLhold.CurrentRow.Cells(3).Value) = "ถูกลบ" Then
-            MessageBox.Show(getMessage("ไม่สามารถแสดงระเบียนได้ เนื่องจากมีสถานะเป็นถูกลบ", {"", MessageBoxButtons.OK, MessageBoxIcon.Warning}))
+            MessageBox.Show(getMessage("ไม่สามารถแสดงระเบียนได้ เนื่องจากมีสถานะเป็นถูกลบ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If
 
