@@ -82,7 +82,7 @@ Public NotInheritable Class FrmBibCard
     Private Sub customToolbar(ByVal ctrl As Control)
         If TypeOf ctrl Is ToolStrip Then
             ' "pageSetup" is the name of the viewer's own toolbar button.
-            Dim pageSetupItem As ToolStripItem = CType(ctrl, ToolStrip).Items.Cast(Of ToolStripItem).First(Function(o) o.Name = "pageSetup")
+            Dim pageSetupItem As ToolStripItem = CType(ctrl, ToolStrip).Items.Cast(Of ToolStripItem).FirstOrDefault(Function(o) o.Name = "pageSetup")
             If pageSetupItem IsNot Nothing Then
                 CType(ctrl, ToolStrip).Items.Remove(pageSetupItem)
             End If
@@ -94,7 +94,7 @@ Public NotInheritable Class FrmBibCard
             Next
 
             If ctrl.ContextMenuStrip IsNot Nothing Then
-                Dim pageSetupItem As ToolStripItem = ctrl.ContextMenuStrip.Items.Cast(Of ToolStripItem).First(Function(o) o.Name = "m_pageSetupToolStripMenuItem")
+                Dim pageSetupItem As ToolStripItem = ctrl.ContextMenuStrip.Items.Cast(Of ToolStripItem).FirstOrDefault(Function(o) o.Name = "m_pageSetupToolStripMenuItem")
                 If pageSetupItem IsNot Nothing Then
                     ctrl.ContextMenuStrip.Items.Remove(pageSetupItem)
                 End If
