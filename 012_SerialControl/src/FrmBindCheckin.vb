@@ -176,6 +176,7 @@ Public Class FrmBindCheckin
                 i = i + 1
             Else
                 MessageBox.Show(getMessage("พบข้อผิดพลาด กรุณาทำรายการใหม่", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation))
+                ExtSQL.CloseConn()
                 Exit Sub
 
             End If
@@ -258,6 +259,7 @@ Public Class FrmBindCheckin
                             Comm.Parameters.Add(New OracleParameter("itemid", DR1.Item("itemid").ToString))
                             Comm.ExecuteNonQuery()
                         End While
+                        DR1.Close()
                     End While
                     DR.Close()
                     If DR1 IsNot Nothing Then
