@@ -31,7 +31,7 @@ Public Class FrmBindPrint
         _chkID = Chk
         CreateBody()
         ' CreateBody must run first so the browser loads the newly written file. When no items are
-        ' found, the file is left as it was.
+        ' found, the file is written empty.
         wbsBindChk.Url = New Uri(BindFile)
     End Sub
     Private Sub CreateBody()
@@ -88,7 +88,7 @@ Public Class FrmBindPrint
         For p As Integer = 0 To chkIDs.Length - 1
             chkParams.Add(":chk" & p)
         Next
-        strSQL = "select a.bibid,a.title, g.locationnamethai,b.enumlev1,b.enumlev2,b.enumlev3,b.chrolev3,b.chrolev2,b.chrolev1,c.binderydate,c.note, "
+        strSQL = "select a.bibid,a.title, g.locationnamethai,b.enumlev1,b.enumlev2,b.enumlev3,b.enumlev4,b.enumlev5,b.enumlev6,b.chrolev4,b.chrolev3,b.chrolev2,b.chrolev1,c.binderydate,c.note, "
         strSQL &= "b.checkinid,b.holdingid,b.tagline,b.bindid "
         strSQL &= "from  lib_bibinfo a,lib_srlcheckin b,lib_srlbinding c,Lib_srlmarcholding d, lib_srlbindingvendor f,lib_location g "
         strSQL &= "where b.checkinid in (" & String.Join(",", chkParams) & ") "
@@ -117,10 +117,11 @@ Public Class FrmBindPrint
                 db.OpenConn() : Comm = New OracleCommand(strSQL, db.Conn)
                 Comm.Parameters.Add(New OracleParameter("linenumber", DS.Tables("result").Rows(j)("tagline").ToString))
                 Comm.Parameters.Add(New OracleParameter("holdingid", DS.Tables("result").Rows(j)("holdingid").ToString))
-                Dr = Comm.ExecuteReader : Dr.Read()
+                Dr = Comm.ExecuteReader
                 subfield = ""
-                subfield = Dr.Item("subfield").ToString
+                If Dr.Read() Then subfield = Dr.Item("subfield").ToString
                 Dr.Close()
+                db.CloseConn()
 
                 ' A fresh DataSet for each row means a SubFields table left over from an earlier
                 ' row is never read.
@@ -184,7 +185,6 @@ Public Class FrmBindPrint
                 Else
                     drow("snote") = title
                 End If
-                db.CloseConn()
                 dt.Rows.Add(drow)
             Next
 
@@ -219,6 +219,7 @@ Public Class FrmBindPrint
             FileWrite.Write(EmailBody(0))
             FileWrite.Close() : FileOpen.Close()
         Else
+            File.WriteAllText(BindFile, "", System.Text.Encoding.UTF8)
             MessageBox.Show(getMessage("ไม่พบรายการวารสารเย็บเล่ม", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation))
         End If
     End Sub
