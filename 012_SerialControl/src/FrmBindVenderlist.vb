@@ -33,7 +33,7 @@ Public Class FrmBindVenderlist
         tsbBvdAdd.Enabled = True
 
         strSQL = "select count(bvdid) from lib_srlbindingvendor"
-        totalRecord = CInt(db.GetResult(strSQL))
+        totalRecord = CInt(Val(db.GetResult(strSQL)))
 
         errTxt = db.GetError
         If errTxt <> "" Then
@@ -41,6 +41,13 @@ Public Class FrmBindVenderlist
             GoTo lnExit
 
         End If
+
+        ' A partial last page still counts: 31 vendors at 15 per page gives 3 pages. An empty
+        ' table still shows one page, and pageNo is pulled back to the last page when it runs past
+        ' it.
+        pageMax = Math.Ceiling(totalRecord / perPage)
+        If pageMax = 0 Then pageMax = 1
+        If pageMax < pageNo Then pageNo = pageMax
 
         strSQL = "select * from ("
         strSQL += "select rownum as myrow, a.* from ("
@@ -58,14 +65,6 @@ Public Class FrmBindVenderlist
                 GoTo lnExit
             End If
         End If
-
-
-        ' A partial last page still counts: 31 vendors at 15 per page gives 3 pages. An empty
-        ' table still shows one page, and pageNo is pulled back to the last page when it runs past
-        ' it.
-        pageMax = Math.Ceiling(totalRecord / perPage)
-        If pageMax = 0 Then pageMax = 1
-        If pageMax < pageNo Then pageNo = pageMax
 
 
         For i As Integer = 0 To dt.Rows.Count - 1
