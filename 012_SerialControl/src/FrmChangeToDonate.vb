@@ -85,6 +85,8 @@ Public Class FrmChangeToDonate
             ' column is read whatever Read returns.
             DR.Read()
             Tag852 = DR("subfield").ToString
+            DR.Close()
+            Db.CloseConn()
             ' Takes three characters from index 22 of the first SubFields row. That row must exist
             ' and be at least 25 characters long, or this throws. The value is the same for every
             ' check-in row.
@@ -185,7 +187,7 @@ Public Class FrmChangeToDonate
 
         'ยกเลิก-------------------------------------------------
         strSQL = "select count(itemid) as Cntitm  from lib_srlcheckinitem "
-        strSQL &= "where checkinid in (" & Chk & ") order by checkinid"
+        strSQL &= "where checkinid in (" & Chk & ")"
 
         Dim Db As New DbExecute
         Db.OpenConn()
@@ -207,7 +209,7 @@ Public Class FrmChangeToDonate
 
         'เพิ่ม---------------------------------------
         strSQL = "select count(jmarcid) as Cnt from lib_srljmarcindex "
-        strSQL &= "where checkinid in (" & Chk & ") order by checkinid"
+        strSQL &= "where checkinid in (" & Chk & ")"
         Db.OpenConn()
         Comm = New OracleCommand(strSQL, Db.Conn)
         DR = Comm.ExecuteReader
@@ -245,6 +247,7 @@ Public Class FrmChangeToDonate
 #Region "Button"
     Private Sub BtnAdd_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnAdd.Click
         Dim sts As String = CmbChkstatus.SelectedValue.ToString
+        If sts = "" Then Return
         strSQL = "update lib_srlcheckin set checkstatus= :sts where checkinid in (" & Chk & ")"
         Dim Db As New DbExecute
         Db.OpenConn()
