@@ -78,7 +78,7 @@ Public NotInheritable Class FrmDash
         ' substr is 1-based, so this reads leader position 05, the MARC record status, where 'd'
         ' marks a deleted record. The same test is used in the other three queries.
         str = str & "and a.bibid not in(select bibid from lib_srlmarcholding where substr(leader,6,1)<>'d')"
-        str = str & "and a.bibid not in (select nvl(bibid,'0') as bibid from (select bibid,dbms_lob.substr(subfield,24,1) as sub from lib_bibdirdf where tagid ='008')"
+        str = str & "and a.bibid not in (select nvl(bibid,'0') as bibid from (select bibid,dbms_lob.substr(subfield,1,24) as sub from lib_bibdirdf where tagid ='008')"
         str = str & "where sub ='s' or sub ='o')"
 
 
@@ -103,12 +103,12 @@ Public NotInheritable Class FrmDash
         ' count
         taskCount += nResult
 
-        str = "select count(checkinid) "
+        str = "select count(checkinid) from (select a.checkinid "
         str = str & "from lib_srlcheckin a, lib_srlmarcholding b, lib_srlstatus d, lib_bibinfo e "
         str = str & "where(b.holdingid = a.holdingid and a.checkstatus = 29 and a.idxfinishstatus = d.srlstsid) "
         str = str & "and b.bibid = e.bibid and a.idxfinishstatus not in (45,56) "
         str = str & "and substr(b.leader,6,1)<>'d' and a.receivedate is not null and a.issuetype <> 58 "
-        str = str & "order by a.receivedate, e.title, a.checkinid"
+        str = str & "order by a.receivedate, e.title, a.checkinid)"
 
         nResult = db.ExecuteScalar(str)
         cErr = db.GetError
