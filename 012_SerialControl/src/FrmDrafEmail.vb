@@ -76,21 +76,21 @@ Public Class FrmDrafEmail
         ' An empty letter sends nothing and shows no message.
         If Body.Item(0).ToString <> "" Then
 
-            Dim Mail As New MailMessage
-            ' MailAddress raises FormatException for a malformed address, and this happens before
-            ' the Try, which only catches SmtpException.
-            Mail.From = New MailAddress(Txtfrom.Text)
-            Mail.To.Add(New MailAddress(TxtTo.Text))
-
-            Mail.Bcc.Add(New MailAddress(ToBcc))
-            Mail.Subject = TxtSubject.Text
-            Mail.IsBodyHtml = True
-            Mail.Body = Body.Item(0).ToString
-            Mail.BodyEncoding = System.Text.Encoding.UTF8
-
-            Dim Smtp As New SmtpClient(ClaimSMTP)
-            Smtp.Credentials = New System.Net.NetworkCredential(Txtfrom.Text, TextPassword.Text)
             Try
+                Dim Mail As New MailMessage
+                ' MailAddress raises FormatException for a malformed address, which is reported as a
+                ' failed send.
+                Mail.From = New MailAddress(Txtfrom.Text)
+                Mail.To.Add(New MailAddress(TxtTo.Text))
+
+                Mail.Bcc.Add(New MailAddress(ToBcc))
+                Mail.Subject = TxtSubject.Text
+                Mail.IsBodyHtml = True
+                Mail.Body = Body.Item(0).ToString
+                Mail.BodyEncoding = System.Text.Encoding.UTF8
+
+                Dim Smtp As New SmtpClient(ClaimSMTP)
+                Smtp.Credentials = New System.Net.NetworkCredential(Txtfrom.Text, TextPassword.Text)
                 ' On port 587 with EnableSsl, SmtpClient upgrades the connection through STARTTLS.
                 Smtp.Port = CInt("587")
                 Smtp.EnableSsl = True
@@ -98,6 +98,8 @@ Public Class FrmDrafEmail
                 MessageBox.Show(getMessage("ส่งอีเมล์และบันทึกประวัติการส่งอีเมล์ทวงเรียบร้อยแล้ว", "", MessageBoxButtons.OK, MessageBoxIcon.Information))
 
             Catch ex As SmtpException
+                MessageBox.Show(getMessage("ส่งอีเมล์ไม่สำเร็จ..กรุณาคลิก OK เพื่อทำการส่งใหม่อีกครั้ง", "", MessageBoxButtons.OK, MessageBoxIcon.Information))
+            Catch ex As FormatException
                 MessageBox.Show(getMessage("ส่งอีเมล์ไม่สำเร็จ..กรุณาคลิก OK เพื่อทำการส่งใหม่อีกครั้ง", "", MessageBoxButtons.OK, MessageBoxIcon.Information))
 
             End Try
@@ -140,12 +142,11 @@ Public Class FrmDrafEmail
         Comm.Parameters.Add(New OracleParameter("vdid", Vdid))
         Comm.ExecuteNonQuery()
         Dr = Comm.ExecuteReader()
-        ' The last vendor row wins; a null vdmail or vdcontactlang makes CStr throw
-        ' InvalidCastException.
+        ' The last vendor row wins; a null vdmail or vdcontactlang reads as an empty string.
         While Dr.Read
-            ToEmail = CStr(Dr.Item("vdmail"))
+            ToEmail = If(IsDBNull(Dr.Item("vdmail")), "", CStr(Dr.Item("vdmail")))
 
-            ctlang = CStr(Dr.Item("vdcontactlang"))
+            ctlang = If(IsDBNull(Dr.Item("vdcontactlang")), "", CStr(Dr.Item("vdcontactlang")))
 
         End While
         Database.CloseConn()
