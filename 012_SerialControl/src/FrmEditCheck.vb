@@ -39,8 +39,8 @@ Public Class FrmEditCheck
     ''' picker from it. The constructor calls it, and so does Refresh.
     ''' </summary>
     Private Sub SetLabel()
+        Dim DB As New DbExecute
         Try
-            Dim DB As New DbExecute
             Dim SubF As String
             strSQL = "select * "
             strSQL &= "from lib_srlcheckin a, lib_srltaglist b "
@@ -141,7 +141,6 @@ Public Class FrmEditCheck
                         oldDate = FC.dFormat(.Item("expectdate").ToString)
                 End Select
             End With
-            DB.CloseConn(Nothing)
         Catch ex As Exception
             Dim fnc As New DbExecute
             errors = fnc.GetError
@@ -150,6 +149,9 @@ Public Class FrmEditCheck
                 & Chr(13) & Chr(10) & errors, "", _
                 MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
+        Finally
+            If DR IsNot Nothing Then DR.Close()
+            DB.CloseConn(Nothing)
         End Try
     End Sub
 
@@ -168,7 +170,7 @@ Public Class FrmEditCheck
                     If lblC2L.Text = "(month)" Then
                         Dim prog As Regex
                         T = txtC2V.Text
-                        prog = New Regex("0[1-9]|1[012]")
+                        prog = New Regex("^(0[1-9]|1[012])$")
                         ' And binds tighter than Or, so this branch runs when T holds "/"
                         ' anywhere, or holds "-" and is not two characters long. Otherwise a
                         ' two-character value is checked whole and anything else is rejected.
@@ -289,32 +291,38 @@ Public Class FrmEditCheck
                 strSQL &= "order by checkinid"
                 Dim DB1 As New DbExecute
                 DB1.OpenConn(Nothing)
-                comm = New OracleCommand(strSQL, DB1.Conn)
-                comm.Parameters.Add(New OracleParameter("holdingid", Hold))
-                DR = comm.ExecuteReader
-                Do While DR.Read
-                    strSQL = "update lib_srlcheckin set "
-                    strSQL &= "expectdate='" & Format(DateAdd(DateInterval.Day, DiffDate, oldDate), "yyyyMMdd") & "' "
-                    strSQL &= "where checkinid=" & DR("checkinid").ToString
+                Try
                     comm = New OracleCommand(strSQL, DB1.Conn)
-                    comm.ExecuteNonQuery()
-                Loop
-                MessageBox.Show(getMessage("แก้ไขเรียบร้อยแล้ว", "", MessageBoxButtons.OK, MessageBoxIcon.Information))
-                DB1.CloseConn(Nothing)
+                    comm.Parameters.Add(New OracleParameter("holdingid", Hold))
+                    DR = comm.ExecuteReader
+                    Do While DR.Read
+                        strSQL = "update lib_srlcheckin set "
+                        strSQL &= "expectdate='" & Format(DateAdd(DateInterval.Day, DiffDate, CDate(FC.dFormat(DR("expectdate").ToString))), "yyyyMMdd") & "' "
+                        strSQL &= "where checkinid=" & DR("checkinid").ToString
+                        comm = New OracleCommand(strSQL, DB1.Conn)
+                        comm.ExecuteNonQuery()
+                    Loop
+                    MessageBox.Show(getMessage("แก้ไขเรียบร้อยแล้ว", "", MessageBoxButtons.OK, MessageBoxIcon.Information))
+                Finally
+                    If DR IsNot Nothing Then DR.Close()
+                    DB1.CloseConn(Nothing)
+                End Try
             End If
         Catch ex As Exception
             Dim fnc As New DbExecute
             errors = fnc.GetError
+            If errors = "" Then errors = ex.Message
             If errors <> "" Then
                 ' The third part is 2, which marks cmdOK_Click.
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "05", formID, 2, "1") _
                 & Chr(13) & Chr(10) & errors, "", _
                 MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
+            Exit Sub
         End Try
-        ' Reached after a save or after any exception in the Try, so the dialog closes with OK
-        ' either way. A validation failure leaves earlier by Exit Sub and keeps the dialog open
-        ' for correction.
+        ' Reached only after a save, so the dialog closes with OK. An exception in the Try or a
+        ' validation failure leaves earlier by Exit Sub and keeps the dialog open for
+        ' correction.
         Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
@@ -334,7 +342,7 @@ Public Class FrmEditCheck
                 e.Handled = False
             Case 8, 13
                 e.Handled = False
-            Case Keys.Delete
+            Case 127
                 e.Handled = False
             Case Else
                 e.Handled = True
@@ -375,7 +383,7 @@ Public Class FrmEditCheck
                 e.Handled = False
             Case 8, 13
                 e.Handled = False
-            Case Keys.Delete
+            Case 127
                 e.Handled = False
             Case Else
                 e.Handled = True
@@ -419,14 +427,14 @@ Public Class FrmEditCheck
                 Next
             End If
         End If
-        ' Outside a Try, a piece that is not numeric makes CDbl throw from this handler.
+        ' A piece that is not numeric is rejected like one out of range.
         If lblC2L.Text = "(quarter)" And txtC2V.Text <> "" Then
             T = txtC2V.Text
             Dim Str2() As String
             Str2 = T.Split(Chr(&H2D), Chr(&H2F))
             If Str2(0) <> "" Then
                 For i As Integer = 0 To Str2.Length - 1
-                    If (CDbl(Str2(i)) < 1 Or CDbl(Str2(i)) > 4) Then
+                    If Not IsNumeric(Str2(i)) OrElse (CDbl(Str2(i)) < 1 Or CDbl(Str2(i)) > 4) Then
                         MessageBox.Show(getMessage("กรุณาระบุตัวเลขตั้งแต่ 1-4 ใช้แทนไตรมาสที่ออก", "", _
                                       MessageBoxButtons.OK, MessageBoxIcon.Exclamation))
                         txtC2V.Text = ""
@@ -445,7 +453,7 @@ Public Class FrmEditCheck
                 e.Handled = False
             Case 8, 13
                 e.Handled = False
-            Case Keys.Delete
+            Case 127
                 e.Handled = False
             Case Else
                 e.Handled = True
@@ -463,7 +471,7 @@ Public Class FrmEditCheck
             str = T.Split(Chr(&H2D), Chr(&H2F))
             If str(0) <> "" Then
                 For i As Integer = 0 To str.Length - 1
-                    If (CDbl(str(i)) < 1 Or CDbl(str(i)) > 31) Then
+                    If Not IsNumeric(str(i)) OrElse (CDbl(str(i)) < 1 Or CDbl(str(i)) > 31) Then
                         MessageBox.Show(getMessage("กรุณาระบุตัวเลขตั้งแต่ 1-31 ใช้แทนวันที่ออก", "", _
                                     MessageBoxButtons.OK, MessageBoxIcon.Exclamation))
                         txtC3V.Text = ""
