@@ -130,6 +130,8 @@ Public Class FrmExistPattern
                     Me.dgvPattern.Rows.Add(False, Rd("tmpname").ToString, Rd("indicator1").ToString, Rd("indicator2").ToString, Rd("tmpdata").ToString.Replace(ChrW(31), SubfieldCode))
 
                     Dim s As String = Rd("tmpdata").ToString
+                    eLev = 0
+                    cLev = 0
 
                     ' The enumeration level is the highest subfield a to f present. For example,
                     ' data with both ChrW(31)a and ChrW(31)c gives 3.
@@ -181,7 +183,7 @@ Public Class FrmExistPattern
                 dgvPattern.Rows.Clear()
                 For Each Drow In DTmp.Rows
                     If Drow("tmpeLev").ToString = nudEnum.Value.ToString And Drow("tmpcLev").ToString = nudChro.Value.ToString Then
-                        dgvPattern.Rows.Add(False, Drow("tmpname").ToString, "", "", Drow("tmpdata").ToString)
+                        dgvPattern.Rows.Add(False, Drow("tmpname").ToString, Drow("tmpind1").ToString, Drow("tmpind2").ToString, Drow("tmpdata").ToString)
                     End If
                 Next
                 ' When nothing matches, warn the user and list every template again so the grid is
@@ -189,14 +191,14 @@ Public Class FrmExistPattern
                 If dgvPattern.Rows.Count = 0 Then
                     Windows.Forms.MessageBox.Show(Me.getMessage("ไม่มีข้อมูล"), String.Empty, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     For Each Drow In DTmp.Rows
-                        dgvPattern.Rows.Add(False, Drow("tmpname").ToString, " ", " ", Drow("tmpdata").ToString)
+                        dgvPattern.Rows.Add(False, Drow("tmpname").ToString, Drow("tmpind1").ToString, Drow("tmpind2").ToString, Drow("tmpdata").ToString)
                     Next
                 End If
             End If
         Else
             dgvPattern.Rows.Clear()
             For Each Drow In DTmp.Rows
-                dgvPattern.Rows.Add(False, Drow("tmpname").ToString, " ", " ", Drow("tmpdata").ToString)
+                dgvPattern.Rows.Add(False, Drow("tmpname").ToString, Drow("tmpind1").ToString, Drow("tmpind2").ToString, Drow("tmpdata").ToString)
             Next
         End If
     End Sub
@@ -251,6 +253,9 @@ Public Class FrmExistPattern
     End Sub
 
     Private Sub tmiOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tmiOK.Click
+        If Me.dgvPattern.CurrentRow Is Nothing Then
+            Exit Sub
+        End If
         Selected(Me.dgvPattern.CurrentRow.Index)
     End Sub
 
@@ -273,7 +278,7 @@ Public Class FrmExistPattern
 
         If e.Button = System.Windows.Forms.MouseButtons.Right Then
             If Not e.RowIndex = -1 Then
-                Me.dgvPattern.CurrentCell = Me.dgvPattern.Rows(e.RowIndex).Cells(e.ColumnIndex)
+                Me.dgvPattern.CurrentCell = Me.dgvPattern.Rows(e.RowIndex).Cells(Math.Max(e.ColumnIndex, 0))
             End If
         End If
     End Sub
