@@ -3,6 +3,7 @@ Imports System.IO
 
 Public Class FrmFullSerialCover
     Private Const formID As Integer = 53
+    Private isClosed As Boolean = False
 
     ''' <summary>
     ''' The download starts at once. DoWork reads the array by index as address, username, password.
@@ -38,6 +39,9 @@ Public Class FrmFullSerialCover
     End Sub
 
     Private Sub bgwCover_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwCover.RunWorkerCompleted
+        If isClosed Then
+            Return
+        End If
         Dim cover As Image = My.Resources.NoImageBook
         ' With no result, as after a failed download, NoImageBook is shown.
         If e.Result IsNot Nothing AndAlso File.Exists(e.Result.ToString) Then
@@ -56,6 +60,7 @@ Public Class FrmFullSerialCover
     ''' delete fullcover.jpg.
     ''' </summary>
     Private Sub FrmFullBookCover_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        isClosed = True
         If ptbCover.Image IsNot Nothing Then
             ptbCover.Image.Dispose()
         End If
