@@ -126,7 +126,7 @@ Public NotInheritable Class FrmHelpHoldMarc
         ' The tag is matched by containment on the lowered id, while subfields and indicators
         ' below use exact, case-sensitive equality.
         Dim dr = From r As DataRow In dtHoldTag
-                 Where r("tagid").ToString.ToLower.Contains(gs)
+                 Where r("tagid").ToString.ToLower.Contains(gs.ToLower)
 
         If dr IsNot Nothing Then
             If dr.Count <> 0 Then
