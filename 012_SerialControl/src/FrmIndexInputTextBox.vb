@@ -201,12 +201,16 @@ Public NotInheritable Class FrmIndexInputTextBox
     End Sub
 
     Private Sub FrmInputTextBox_Load(sender As Object, e As EventArgs) Handles Me.Load
-        ' Only the text-field overload fills column 2, so the first row added must be a text field
-        ' or ctrl is Nothing here. At least one addInput call must come before Load.
+        ' Only the text-field overload fills column 2, so the first row that has a control there is
+        ' used. At least one addInput call must come before Load.
         Dim ctrl = TableLayoutPanel1.GetControlFromPosition(2, 0) 'สับให้ถูก column
+        For row As Integer = 1 To TableLayoutPanel1.RowCount - 1
+            If ctrl IsNot Nothing Then Exit For
+            ctrl = TableLayoutPanel1.GetControlFromPosition(2, row)
+        Next
         ' The extra width is the spinner cell minus its 16 px image. For example, a 40 px cell
         ' widens every input in column 1 by 24 px.
-        Dim spinWidth As Integer = ctrl.Width - 16
+        Dim spinWidth As Integer = If(ctrl Is Nothing, 0, ctrl.Width - 16)
 
         For idx As Integer = 0 To TableLayoutPanel1.RowCount - 1
             'ปรับขนาดความกว้า textbox เพื่อให้พอดีกับ ตาราง TableLayoutPanel1
@@ -246,5 +250,18 @@ Public NotInheritable Class FrmIndexInputTextBox
             'หยุดหมุนเว้ยยยยย
             TableLayoutPanel1.GetControlFromPosition(2, e.ProgressPercentage).Visible = False
         End If
+    End Sub
+
+    Private Sub bgwAutoComplete_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwAutoComplete.RunWorkerCompleted
+        If Me.IsDisposed OrElse e.Error Is Nothing Then
+            Return
+        End If
+        For idx As Integer = 0 To TableLayoutPanel1.RowCount - 1
+            Dim spin As Control = TableLayoutPanel1.GetControlFromPosition(2, idx)
+            If spin IsNot Nothing Then
+                spin.Visible = False
+            End If
+        Next
+        MessageBox.Show(e.Error.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Sub
 End Class
