@@ -266,7 +266,7 @@ Public NotInheritable Class FrmIndexNonMarc
                         data = data.Replace(sub_, "{1} ").Trim
                         sub_ = sub_.Substring(2) 'ตัด subfield ทิ้ง
                     Else
-                        data = data.Replace("{2}", "{1} {2}")
+                        data = data.Replace("{0}", "{0} {1}")
                     End If
                     'Parse time
                     Dim time As String = System.Text.RegularExpressions.Regex.Match(data, "\x1F[y][^\p{C}]+").ToString 'cut
@@ -274,7 +274,7 @@ Public NotInheritable Class FrmIndexNonMarc
                         data = data.Replace(time, "{2} ").Trim
                         time = time.Substring(2) 'ตัด subfield ทิ้ง
                     Else
-                        data = data.Replace("{3}", "{2} {3}")
+                        data = data.Replace("{1}", "{1} {2}")
                     End If
                     'Parse geo
                     Dim geo As String = System.Text.RegularExpressions.Regex.Match(data, "\x1F[z][^\p{C}]+").ToString 'cut
