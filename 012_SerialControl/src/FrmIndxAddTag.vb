@@ -82,6 +82,7 @@ Public Class FrmIndxAddTag
         ' Authority fields and control fields 000-009 need no indicators, so the dialog closes
         ' with OK as soon as the tag is complete. In offline mode it stays open until Add is
         ' pressed.
+        _isAuthorityTag = GlobalVar.AuthorityTag.Contains(tbxTag.Text)
         If GlobalVar.AuthorityTag.Contains(tbxTag.Text) OrElse tbxTag.Text <= "009" Then
             If Not BelsaVik.PublicVar.OfflineMode Then DialogResult = Windows.Forms.DialogResult.OK
         Else
@@ -105,7 +106,7 @@ Public Class FrmIndxAddTag
     End Sub
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
-        If Trim(tbxTag.Text) <> "" Then DialogResult = Windows.Forms.DialogResult.OK
+        If Trim(tbxTag.Text).Length >= 3 Then DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
