@@ -115,7 +115,7 @@ Public NotInheritable Class FrmIndxHelpMarc
         ' Matches any tag id that contains the typed text, not only an equal one. If several rows
         ' match, each pass overwrites the same four rows, so the last match in tagid order is what
         ' stays on screen.
-        idx = From r In dtIdxTag Where r("tagid").ToString.ToLower.Contains(vTagID)
+        idx = From r In dtIdxTag Where r("tagid").ToString.ToLower.Contains(vTagID.ToLower)
         If idx Is Nothing OrElse idx.Count = 0 Then
             Select Case LocalSettings.Default.SysCulture.ToLower
                 Case "en"
