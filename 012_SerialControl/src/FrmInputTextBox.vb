@@ -245,9 +245,13 @@ Public NotInheritable Class FrmInputTextBox
     Private Sub FrmInputTextBox_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' ปรับขนาด TextBox ให้กว้างขึ้น
         Dim pnlImage As Control = TableLayoutPanel1.GetControlFromPosition(2, 0)
+        For irow As Integer = 1 To TableLayoutPanel1.RowCount - 1
+            If pnlImage IsNot Nothing Then Exit For
+            pnlImage = TableLayoutPanel1.GetControlFromPosition(2, irow)
+        Next
         ' Column 2 is sized by its widest cell. Whatever exceeds the 16-pixel spinner goes to the
         ' value column: a 56-pixel column widens every value control by 40.
-        Dim adjwidth As Integer = pnlImage.Width - 16
+        Dim adjwidth As Integer = If(pnlImage Is Nothing, 0, pnlImage.Width - 16)
 
         For irow As Integer = 0 To TableLayoutPanel1.RowCount - 1
             With TableLayoutPanel1.GetControlFromPosition(1, irow)
@@ -268,7 +272,12 @@ Public NotInheritable Class FrmInputTextBox
             ctrl = TableLayoutPanel1.GetControlFromPosition(1, irow)
             If TypeOf ctrl Is TextBox AndAlso (ctrl.Tag IsNot Nothing) Then
                 Dim objTxt As Object() = DirectCast(ctrl.Tag, Object())
-                list = addAutoCompleteSource(DirectCast(ctrl, TextBox), CType(CInt(objTxt(0)), NonMarcAttr), CStr(objTxt(1)))
+                Try
+                    list = addAutoCompleteSource(DirectCast(ctrl, TextBox), CType(CInt(objTxt(0)), NonMarcAttr), CStr(objTxt(1)))
+                Catch ex As Exception
+                    ' Without suggestions the row still works; an empty list hides its spinner.
+                    list = New AutoCompleteStringCollection
+                End Try
                 ' The progress percentage carries the row index, not a percentage, so the progress
                 ' handler can find the matching TextBox and spinner in that row.
                 bgwAutoComplete.ReportProgress(irow, list)
