@@ -657,7 +657,7 @@ Public Class FrmInsertCheckin
                     For i = 0 To values.Length - 1
                         ' Each part is converted to a number for the comparison. For example,
                         ' "1-4" passes and "1-5" is rejected.
-                        If values(i) < 1 Or values(i) > 4 Then
+                        If values(i) = "" OrElse (values(i) < 1 Or values(i) > 4) Then
                             MessageBox.Show(getMessage("กรุณาระบุตัวเลขตั้งแต่ 1-4 ใช้แทนไตรมาสที่ออก", "", MessageBoxButtons.OK, MessageBoxIcon.Warning))
                             txtC2V.Text = ""
                             Exit Sub
@@ -729,8 +729,8 @@ Public Class FrmInsertCheckin
         ' rows may repeat the numbering of the issue they refer to.
         If Type = AddType.Normal Then
             strSQL = "select count(checkinid) from lib_srlcheckin "
-            strSQL &= "where enumlev1=:e1 and enumlev2=:e2 and enumlev3=:e3 and enumlev4=:e4 and "
-            strSQL &= "enumlev5=:e5 and enumlev6=:e6 and chrolev1=:c1 and chrolev2=:c2 and "
+            strSQL &= "where nvl(enumlev1,'0')=nvl(:e1,'0') and enumlev2=:e2 and enumlev3=:e3 and enumlev4=:e4 and "
+            strSQL &= "enumlev5=:e5 and enumlev6=:e6 and nvl(chrolev1,'0')=nvl(:c1,'0') and chrolev2=:c2 and "
             strSQL &= "chrolev3=:c3 and chrolev4=:c4 and holdingid=:hold"
 
             Dim id As Integer
@@ -860,22 +860,25 @@ Public Class FrmInsertCheckin
         ' stores 8 when checked. SP_UpdOrderNo later receives the same Order and flag.
         strSQL &= ":note, ''," & Group & "," & CInt(IIf(ChkOrder.Checked, Order + 1, Order)) & ",'" & ReaDate2 & "')"
         db.OpenConn()
-        Comm = New OracleCommand(strSQL, db.Conn)
-        Comm.BindByName = True
-        Comm.Parameters.Add("hold", Hold)
-        Comm.Parameters.Add("e1", E1)
-        Comm.Parameters.Add("e2", E2)
-        Comm.Parameters.Add("e3", E3)
-        Comm.Parameters.Add("e4", E4)
-        Comm.Parameters.Add("e5", E5)
-        Comm.Parameters.Add("e6", E6)
-        Comm.Parameters.Add("c1", C1)
-        Comm.Parameters.Add("c2", C2)
-        Comm.Parameters.Add("c3", C3)
-        Comm.Parameters.Add("c4", C4)
-        Comm.Parameters.Add("note", txtNote.Text)
-        Comm.ExecuteNonQuery()
-        db.CloseConn()
+        Try
+            Comm = New OracleCommand(strSQL, db.Conn)
+            Comm.BindByName = True
+            Comm.Parameters.Add("hold", Hold)
+            Comm.Parameters.Add("e1", E1)
+            Comm.Parameters.Add("e2", E2)
+            Comm.Parameters.Add("e3", E3)
+            Comm.Parameters.Add("e4", E4)
+            Comm.Parameters.Add("e5", E5)
+            Comm.Parameters.Add("e6", E6)
+            Comm.Parameters.Add("c1", C1)
+            Comm.Parameters.Add("c2", C2)
+            Comm.Parameters.Add("c3", C3)
+            Comm.Parameters.Add("c4", C4)
+            Comm.Parameters.Add("note", txtNote.Text)
+            Comm.ExecuteNonQuery()
+        Finally
+            db.CloseConn()
+        End Try
 
 
         ' Only status 29 (combo index 1) gets a row in lib_srlcheckinitem, with empty itemid and
@@ -1066,7 +1069,7 @@ Public Class FrmInsertCheckin
             If values(0) <> "" Then
                 Dim i As Integer
                 For i = 0 To values.Length - 1
-                    If values(i) < 1 Or values(i) > 4 Then
+                    If values(i) = "" OrElse (values(i) < 1 Or values(i) > 4) Then
 
                         MessageBox.Show(getMessage("กรุณาระบุตัวเลขตั้งแต่ 1-4 ใช้แทนไตรมาสที่ออก", "", MessageBoxButtons.OK, MessageBoxIcon.Warning))
                         txtC2V.Text = ""
@@ -1112,7 +1115,7 @@ Public Class FrmInsertCheckin
             If values(0) <> "" Then
                 Dim i As Integer
                 For i = 0 To values.Length - 1
-                    If values(i) < 1 Or values(i) > 31 Then
+                    If values(i) = "" OrElse (values(i) < 1 Or values(i) > 31) Then
                         MessageBox.Show(getMessage("กรุณาระบุตัวเลขตั้งแต่ 1-31 ใช้แทนวันที่ออก", "", MessageBoxButtons.OK, MessageBoxIcon.Warning))
                         txtC3V.Text = ""
                         Exit For
