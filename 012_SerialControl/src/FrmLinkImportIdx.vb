@@ -43,6 +43,7 @@ Public Class FrmLinkImportIdx
     Public Overrides Sub Refresh()
         getData()
         CountIdx()
+        MyBase.Refresh()
     End Sub
 
     Private Sub BtnCancel_Click(sender As Object, e As EventArgs) Handles BtnCancel.Click
@@ -188,13 +189,13 @@ Public Class FrmLinkImportIdx
                     Exit Sub
                 End If
             End If
-            For Each row As DataRow In dt.Rows
-                If dt.Rows.Count <> 0 Then
+            If dt.Rows.Count <> 0 Then
+                For Each row As DataRow In dt.Rows
                     DtgSearch.Rows.Add(False, "", row("source").ToString, row("title").ToString, row("author").ToString, row("checkinid").ToString, row("jmarcid").ToString)
-                Else
-                    MessageBox.Show(getMessage("ไม่พบข้อมูล"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                End If
-            Next
+                Next
+            Else
+                MessageBox.Show(getMessage("ไม่พบข้อมูล"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            End If
         End If
         CountIdx()
 
@@ -298,6 +299,8 @@ Public Class FrmLinkImportIdx
         DR = Comm.ExecuteReader
         DR.Read()
         statuf = CInt(DR("idxfinishstatus").ToString)
+        DR.Close()
+        db.CloseConn()
         ' 45 is the value written on Yes, and any other value brings the prompt back on every
         ' close. 44 is written on No, so an issue answered No is asked again next time.
         If statuf <> 45 Then
@@ -338,7 +341,7 @@ Public Class FrmLinkImportIdx
                 Case Else
                     ' Cancel keeps the form open and reruns the search with the current key.
                     e.Cancel = True
-                    loadSearch()
+                    If tbxKey.Text <> "" Then loadSearch()
 
             End Select
         End If
