@@ -44,8 +44,8 @@ Public NotInheritable Class FrmMainBindlistNew
   '****** Data Grid View *******'
   Private pageNo As Integer = 1
   ''' <summary>
-  ''' Written by both loadData and LoadSentBind, so it holds the page count of whichever list loaded
-  ''' last; the tab-two Last button relies on LoadSentBind having just set it.
+  ''' Page count of the prepared list on tab one, written by loadData. The sent list on tab two
+  ''' keeps its own page count in pageMax1.
   ''' </summary>
   Private pageMax As Integer = 1
 
@@ -59,6 +59,7 @@ Public NotInheritable Class FrmMainBindlistNew
   Private pageNo1 As Integer = 1
   Private pageMax1 As Integer = 1
   Private totalRecord As Integer = 0
+  Private totalRecord1 As Integer = 0
 
   Public Sub New()
 
@@ -234,6 +235,7 @@ Public NotInheritable Class FrmMainBindlistNew
     strSQL &= "and b.issuetype = 50  and b.receivedate is null and substr(leader,6,1)<>'d'"
 
     total = db.ExecuteScalar(strSQL)
+    totalRecord = total
 
     ' Send and Cancel are enabled only while the list has any records at all, not just on this
     ' page.
@@ -285,7 +287,7 @@ Public NotInheritable Class FrmMainBindlistNew
     If Fc.subSymbol(ChkListID).Length <> 0 Then
       Dim f As New FrmBindData(Fc.subSymbol(ChkListHold), Fc.subSymbol(ChkListID), Title, Fc.subSymbol(ChkListBid))
       If f.ShowDialog = Windows.Forms.DialogResult.OK Then
-        loadData(pageNo1)
+        loadData(pageNo)
       End If
     Else
       MessageBox.Show(getMessage("กรุณาเลือกรายการที่ต้องการส่งเย็บเล่ม", "", MessageBoxButtons.OK, MessageBoxIcon.Warning))
@@ -364,7 +366,7 @@ Public NotInheritable Class FrmMainBindlistNew
         Next
         MessageBox.Show(getMessage("ยกเลิกการเตรียมเย็บเล่มเรียบร้อยแล้ว", "", MessageBoxButtons.OK, MessageBoxIcon.Information))
         If confirm Then
-          loadData(pageNo1)
+          loadData(pageNo)
         End If
       End If
     End If
@@ -564,18 +566,19 @@ Public NotInheritable Class FrmMainBindlistNew
     strSQL &= "and c.checkstatus= 47 and c.issuetype = 50"
 
     total = db.ExecuteScalar(strSQL)
+    totalRecord1 = total
 
-    pageMax = CInt(Math.Ceiling(total / RecordPerPage))
-    If pageMax = 0 Then pageMax = 1
+    pageMax1 = CInt(Math.Ceiling(total / RecordPerPage))
+    If pageMax1 = 0 Then pageMax1 = 1
 
-    tslTotalPage2.Text = "/ " & pageMax.ToString("#,##0")
+    tslTotalPage2.Text = "/ " & pageMax1.ToString("#,##0")
     tstCurrentPage2.Text = pageNo1.ToString("#,##0")
     tstCurrentPage2.Width = tslTotalPage2.Width
 
     tsbFirst2.Enabled = (pageNo1 > 1)
     tsbPrev2.Enabled = (pageNo1 > 1)
-    tsbNext2.Enabled = (pageNo1 < pageMax)
-    tsbLast2.Enabled = (pageNo1 < pageMax)
+    tsbNext2.Enabled = (pageNo1 < pageMax1)
+    tsbLast2.Enabled = (pageNo1 < pageMax1)
 
 
   End Sub
@@ -637,6 +640,7 @@ Public NotInheritable Class FrmMainBindlistNew
       ' Index 5 is the image column. It opens the holding in the check-in form as an MDI child,
       ' passing the bibid and holdingid of that row.
       Case 5
+        If DtgSentLst.CurrentRow Is Nothing Then Exit Select
         DtgSentLst.CurrentRow.Cells("ColChb").Value = True
         Dim f As New FrmMainCheckin
         f.getForm(DtgSentLst.CurrentRow.Cells("ColStBibid").Value.ToString, DtgSentLst.CurrentRow.Cells("ColHoldSt").Value.ToString, SerialMode.Checkin)
@@ -645,7 +649,7 @@ Public NotInheritable Class FrmMainBindlistNew
         f.Show()
 
       Case Else
-        DtgSentLst.CurrentRow.Cells("ColChb").Value = True
+        If DtgSentLst.CurrentRow IsNot Nothing Then DtgSentLst.CurrentRow.Cells("ColChb").Value = True
 
     End Select
   End Sub
@@ -653,28 +657,29 @@ Public NotInheritable Class FrmMainBindlistNew
   Private Sub cmbbvd_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmbbvd.SelectionChangeCommitted
     If DtgSentLst.Rows.Count > 0 Then
 
-      pageMax = CInt(Math.Ceiling(totalRecord / CInt(tstCurrentPage2.Text)))
-      If pageMax = 0 Then pageMax = 1
-      If pageMax < pageNo1 Then
-        pageNo1 = pageMax
+      pageMax1 = CInt(Math.Ceiling(totalRecord1 / CInt(tscPage1.Text)))
+      If pageMax1 = 0 Then pageMax1 = 1
+      If pageMax1 < pageNo1 Then
+        pageNo1 = pageMax1
       End If
 
-      LoadSentBind(pageNo1)
-
     End If
+    LoadSentBind(pageNo1)
+    If pageNo1 > pageMax1 Then LoadSentBind(pageMax1)
   End Sub
 
   Private Sub bntfind_Click(sender As Object, e As EventArgs) Handles bntfind.Click
     LoadSentBind(pageNo1)
+    If pageNo1 > pageMax1 Then LoadSentBind(pageMax1)
   End Sub
 
   Private Sub tscPage1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles tscPage1.SelectedIndexChanged
     If DtgSentLst.Rows.Count > 0 Then
 
-      pageMax = CInt(Math.Ceiling(totalRecord / CInt(tstCurrentPage2.Text)))
-      If pageMax = 0 Then pageMax = 1
-      If pageMax < pageNo1 Then
-        pageNo1 = pageMax
+      pageMax1 = CInt(Math.Ceiling(totalRecord1 / CInt(tscPage1.Text)))
+      If pageMax1 = 0 Then pageMax1 = 1
+      If pageMax1 < pageNo1 Then
+        pageNo1 = pageMax1
       End If
 
       LoadSentBind(pageNo1)
@@ -694,7 +699,7 @@ Public NotInheritable Class FrmMainBindlistNew
       Case sender Is tsbNext2
         pageNo1 += 1
       Case sender Is tsbLast2
-        pageNo1 = pageMax
+        pageNo1 = pageMax1
     End Select
 
     LoadSentBind(pageNo1)
