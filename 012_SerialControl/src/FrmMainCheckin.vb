@@ -191,14 +191,16 @@ Public Class FrmMainCheckin
 						Exit Sub
 					End If
 				End If
-				dr = dt.Rows(0)
-				subID = dr.Item("subfield").ToString
-				lineNum = dr.Item("linenumber").ToString
-				dr = Nothing
-				T2.Controls.Clear()
-				Dim CardCheckin As New CheckInCard(bibID, holdingID, lineNum, New_Create)
-				CardCheckin.Dock = DockStyle.Fill
-				T2.Controls.Add(CardCheckin)
+				If dt.Rows.Count > 0 Then
+					dr = dt.Rows(0)
+					subID = dr.Item("subfield").ToString
+					lineNum = dr.Item("linenumber").ToString
+					dr = Nothing
+					T2.Controls.Clear()
+					Dim CardCheckin As New CheckInCard(bibID, holdingID, lineNum, New_Create)
+					CardCheckin.Dock = DockStyle.Fill
+					T2.Controls.Add(CardCheckin)
+				End If
 				T3.Controls.Clear()
 				T4.Controls.Clear()
 
@@ -220,14 +222,16 @@ Public Class FrmMainCheckin
 						Exit Sub
 					End If
 				End If
-				dr = dt.Rows(0)
-				subID = dr.Item("subfield").ToString
-				lineNum = dr.Item("linenumber").ToString
-				dr = Nothing
-				T2.Controls.Clear()
-				Dim CardCheckin As New CheckInCard(bibID, holdingID, lineNum, Edit)
-				CardCheckin.Dock = DockStyle.Fill
-				T2.Controls.Add(CardCheckin)
+				If dt.Rows.Count > 0 Then
+					dr = dt.Rows(0)
+					subID = dr.Item("subfield").ToString
+					lineNum = dr.Item("linenumber").ToString
+					dr = Nothing
+					T2.Controls.Clear()
+					Dim CardCheckin As New CheckInCard(bibID, holdingID, lineNum, Edit)
+					CardCheckin.Dock = DockStyle.Fill
+					T2.Controls.Add(CardCheckin)
+				End If
 				T3.Controls.Clear()
 
 				Dim MCheck As New MCheckin(holdingID, issn, False)
@@ -307,14 +311,16 @@ Public Class FrmMainCheckin
 								Exit Sub
 							End If
 						End If
-						dr = dt.Rows(0)
-						_subID = dr.Item("subfield").ToString
-						_lineNum = dr.Item("linenumber").ToString
-						dr = Nothing
-						T2.Controls.Clear()
-						Dim CardCheckin As New CheckInCard(_bibid, _holdingid, _lineNum, Edit)
-						CardCheckin.Dock = DockStyle.Fill
-						T2.Controls.Add(CardCheckin)
+						If dt.Rows.Count > 0 Then
+							dr = dt.Rows(0)
+							_subID = dr.Item("subfield").ToString
+							_lineNum = dr.Item("linenumber").ToString
+							dr = Nothing
+							T2.Controls.Clear()
+							Dim CardCheckin As New CheckInCard(_bibid, _holdingid, _lineNum, Edit)
+							CardCheckin.Dock = DockStyle.Fill
+							T2.Controls.Add(CardCheckin)
+						End If
 					End If
 				Case 2
 				Case 3
