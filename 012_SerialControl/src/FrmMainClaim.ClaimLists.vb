@@ -100,12 +100,13 @@ Partial Public NotInheritable Class FrmMainClaim
         Dim nolist As Integer = 0
         ' Row numbers continue across pages. For example, the first row of page 2 at 20 per page
         ' shows 21.
-        nolist = (pageNo1 - 1) * CInt(tscPage1.Text)
+        nolist = (pageNo1 - 1) * If(tscPage1.Text = "", 20, CInt(tscPage1.Text))
         If Not Equals(Me.dgvdata.Rows(e.RowIndex).Cells("ColNolist").Value, (nolist + e.RowIndex + 1).ToString("#,##0")) Then Me.dgvdata.Rows(e.RowIndex).Cells("ColNolist").Value = (nolist + e.RowIndex + 1).ToString("#,##0")
 
 
     End Sub
     Private Sub dgvdata_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvdata.CellClick
+        If e.ColumnIndex < 0 Then Exit Sub
         Dim field As String = dgvdata.Columns(e.ColumnIndex).Name
         If field = dgvdata.Columns("Coledit").Name Then
             ' Cells 1, 4 and 5 are the supplier name, vdid and contact language, in the order
@@ -205,6 +206,7 @@ Partial Public NotInheritable Class FrmMainClaim
             DA = New OracleDataAdapter(Comm)
             DA.Fill(dt)
         Catch ex As Exception
+            db.CloseConn()
             If ex.Message <> "" Then
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "05", formID, 2, "1") & ControlChars.NewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
@@ -305,10 +307,10 @@ Partial Public NotInheritable Class FrmMainClaim
         strSQL = "select count(checkinid) "
         strSQL &= "from lib_bibinfo a,lib_srlcheckin b,lib_srlmarcholding c "
         strSQL &= "where b.holdingid = c.holdingid  and a.bibid =c.bibid and b.checkstatus = 30 "
-        ' This count also requires an empty receive date, which the list query does not. Page
-        ' count and the Print and Cancel buttons follow this narrower count.
+        ' This count uses the same conditions as the list query. Page
+        ' count and the Print and Cancel buttons follow this count.
         strSQL &= "and c.vdid = :vdid and c.locationid = '" & LibConfig.LocationID & "' "
-        strSQL &= "and b.receivedate is null and substr(leader,6,1)<>'d'"
+        strSQL &= "and substr(leader,6,1)<>'d'"
         db.OpenConn()
         Comm = New OracleCommand(strSQL, db.Conn)
         Comm.Parameters.Add(New OracleParameter("vdid", vdid))
