@@ -36,6 +36,7 @@ Partial Public NotInheritable Class FrmMainClaim
             xDb.OpenConn()
         Catch ex As Exception
             MessageBox.Show(getMessage("ไม่สามารถเชื่อมต่อฐานข้อมูลได้: " & ex.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Warning))
+            Exit Sub
         End Try
 
         DS = New DataSet
@@ -71,6 +72,8 @@ Partial Public NotInheritable Class FrmMainClaim
         dr.Read()
         Sender = dr("contactname").ToString
         vdLang = dr("vdcontactlang").ToString
+        dr.Close()
+        xDb.CloseConn()
         ' A vendor with no contact language is treated as Thai. That chooses the Thai column
         ' headers and the Thai signature row.
         If vdLang = "" Then
@@ -95,12 +98,13 @@ Partial Public NotInheritable Class FrmMainClaim
         If dr.HasRows Then
             sendername = dr("sender").ToString
             position = dr("jobposition").ToString
-            dr.Close()
-            xDb.CloseConn()
         End If
+        dr.Close()
+        xDb.CloseConn()
         msg = TxtTitle.Text
         todoner = TxtToDoner.Text
         MsgData = TxtMessage.Text
+        MsgDate = Date.Today.ToLongDateString()
         Dim bodyss As String
         ' Each underscore in the message becomes a new paragraph with an indent of ten
         ' non-breaking spaces, e.g. "A_B" gives "A<p> ...B".
@@ -259,6 +263,8 @@ Partial Public NotInheritable Class FrmMainClaim
                         CountType = "2"
                     End If
                 End If
+                dr.Close()
+                DB.CloseConn()
                 strSQL = "insert into lib_srlclaimlst(claimlstid, checkinid, emailflag,printflag,claimcnt)"
                 strSQL &= "values(:claimlstid"
                 strSQL &= ",:checkinid"
@@ -273,6 +279,7 @@ Partial Public NotInheritable Class FrmMainClaim
                 Comm.Parameters.Add(New OracleParameter("checkinid", ctarray(i)))
                 Comm.Parameters.Add(New OracleParameter("claimcnt", CountType))
                 Comm.ExecuteNonQuery()
+                DB.CloseConn()
             Next
             ' Runs after the inserts, so the claim rows are already stored whether or not a letter
             ' is produced.
@@ -348,7 +355,7 @@ Partial Public NotInheritable Class FrmMainClaim
 
         If DtgClaimlist.Rows.Count > 0 Then
             ' Rounds up, e.g. total 45 divided by 20 gives 3 pages.
-            pageMax = CInt(Math.Ceiling(total / CInt(tstCurrentPage.Text)))
+            pageMax = CInt(Math.Ceiling(total2 / CInt(tscPage.Text)))
             ' An empty result still counts as one page, so pageNo never becomes 0 here.
             If pageMax = 0 Then
                 pageMax = 1
