@@ -89,7 +89,7 @@ Partial Public NotInheritable Class FrmMainClaim
             strSQL = "select * from (select rownum rnum, g.* from "
             strSQL &= "( "
             strSQL &= "select b.bibid,a.holdingid,a.checkinid,nvl(c.vdnameth,c.vdnameeng) as vdnameth,c.vdcontectperson ||'  '|| c.vdnameth as contactname,"
-            strSQL &= "a.enumlev1,a.enumlev2, a.enumlev3, a.chrolev1, a.chrolev2, a.chrolev3,d.title,a.tagline, a.issuetype,b.vdid,h.isbnissn "
+            strSQL &= "a.enumlev1,a.enumlev2, a.enumlev3, a.enumlev4, a.enumlev5, a.enumlev6, a.chrolev1, a.chrolev2, a.chrolev3, a.chrolev4,d.title,a.tagline, a.issuetype,b.vdid,h.isbnissn "
             strSQL &= "from lib_srlclaimhistory f, lib_srlclaimlst e, lib_srlcheckin a, lib_srlmarcholding b,lib_acqvendor  c, "
             strSQL &= "(lib_bibinfo d left outer join lib_bibisbn h on d.bibid=h.bibid) "
             strSQL &= "where (f.dateact>='" & sdt & "' and f.dateact<='" & edt & "') "
@@ -105,7 +105,7 @@ Partial Public NotInheritable Class FrmMainClaim
             strSQL &= "and c.vdid =  b.vdid "
             strSQL &= "and b.locationid='" & LibConfig.LocationID & "' "
             strSQL &= "group by b.bibid,a.holdingid, a.checkinid, nvl(c.vdnameth, c.vdnameeng), c.vdcontectperson ||'  '|| c.vdnameth,"
-            strSQL &= "a.enumlev1, a.enumlev2, a.enumlev3, a.chrolev1, a.chrolev2, a.chrolev3, d.title, a.tagline, a.issuetype, b.vdid, a.expectdate ,h.isbnissn "
+            strSQL &= "a.enumlev1, a.enumlev2, a.enumlev3, a.enumlev4, a.enumlev5, a.enumlev6, a.chrolev1, a.chrolev2, a.chrolev3, a.chrolev4, d.title, a.tagline, a.issuetype, b.vdid, a.expectdate ,h.isbnissn "
             strSQL &= "order by c.vdcontectperson ||'  '|| c.vdnameth ,d.title,a.expectdate "
             strSQL &= ")g "
             ' rownum is assigned in the inner select after its order by, and the range is filtered
@@ -292,6 +292,7 @@ Partial Public NotInheritable Class FrmMainClaim
         Else
             StrArray = Fc.subSymbol(tagchk).Split(","c)
             For i As Integer = 0 To StrArray.Length - 1
+                claimcnt = Nothing
                 strSQL = "select claimcnt from lib_srlclaimlst where checkinid = :checkinid"
                 Db.OpenConn()
                 Comm = New OracleCommand(strSQL, Db.Conn)
@@ -311,6 +312,8 @@ Partial Public NotInheritable Class FrmMainClaim
                         claimcnt = "2"
                     End If
                 End If
+                dr.Close()
+                Db.CloseConn()
                 strSQL = "insert into lib_srlclaimlst(claimlstid, checkinid, emailflag,printflag,claimcnt)"
                 strSQL &= "values(:claimlstid"
                 strSQL &= ",:checkinid"
@@ -325,6 +328,7 @@ Partial Public NotInheritable Class FrmMainClaim
                 ' Nothing is sent as an empty string, which Oracle stores as NULL.
                 Comm.Parameters.Add("claimcnt", If(claimcnt, ""))
                 Comm.ExecuteNonQuery()
+                Db.CloseConn()
 
             Next
 
