@@ -35,6 +35,7 @@ Partial Public NotInheritable Class FrmMainClaim
             CNA.OpenConn()
         Catch ex As Exception
             MessageBox.Show(getMessage("ไม่สามารถเชื่อมต่อฐานข้อมูลได้: " & ex.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Warning))
+            Exit Sub
         End Try
         DS = New DataSet
         DA = New OracleDataAdapter(strSQL, CNA.Conn)
@@ -73,6 +74,8 @@ Partial Public NotInheritable Class FrmMainClaim
         ' An empty contact language counts as Thai. Any value other than "tha" gets the English
         ' table header below.
         If vdLang = "" Then vdLang = "tha"
+        dr.Close()
+        CNA.CloseConn()
 
         '############## Start Sub Message data #############
         strSQL = "select * from lib_srlclaimmessage "
@@ -94,10 +97,11 @@ Partial Public NotInheritable Class FrmMainClaim
 
             Sender = dr("sender").ToString 'ชื่อผู้ส่ง
             JobPosition = dr("jobposition").ToString 'ตำแหน่ง
-            dr.Close()
-            CNA.CloseConn()
 
         End If
+        dr.Close()
+        CNA.CloseConn()
+        If Message1 Is Nothing Then Exit Sub
         ' Each underscore in message1 starts a new paragraph indented by ten non-breaking spaces.
         ' For example, "A_B" gives "A<p>" followed by ten &nbsp; and then "B".
         Dim strMessage13 As String = Message1.Replace("_", "<p> &nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;")
@@ -118,7 +122,7 @@ Partial Public NotInheritable Class FrmMainClaim
             strMessage3 &= "<table align=center style='font-face:Tahoma, Verdana, Segoe, sans-serif; font-size:16px' cellpadding=3 cellspacing=1 border=1>"
             strMessage3 &= "<tr valign=top bgcolor='#c0c0c0'>"
             strMessage3 &= "<td width=50 align=center><b><font style='font-face:Tahoma, Verdana, Segoe, sans-serif; font-size:14px'>ลำดับ</b></td>"
-            strMessage3 &= "<td width=400 align=center><b><font style='font-face:Tahoma, Verdana, Segoe, sans-serif font-size:14px'>ชื่อวารสาร</b></td>"
+            strMessage3 &= "<td width=400 align=center><b><font style='font-face:Tahoma, Verdana, Segoe, sans-serif; font-size:14px'>ชื่อวารสาร</b></td>"
             strMessage3 &= "<td width=100 align=center><b><font style='font-face:Tahoma, Verdana, Segoe, sans-serif; font-size:14px'>ISSN</b></td>"
             strMessage3 &= "<td width=250 align=center><b><font style='font-face:Tahoma, Verdana, Segoe, sans-serif; font-size:14px'>ข้อมูลตัวเล่ม</b></td></tr>"
         Else
@@ -265,9 +269,9 @@ Partial Public NotInheritable Class FrmMainClaim
     End Sub
     Private Sub tscPage2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tscPage2.SelectedIndexChanged
         If dgvdata.Rows.Count > 0 Then
-            ' The last page is the ceiling of total3 over the per-page count in tstCurrentPage2.
+            ' The last page is the ceiling of total3 over the per-page count in tscPage2.
             ' For example, 45 records at 20 per page give 3.
-            pageMax = CInt(Math.Ceiling(total3 / CInt(tstCurrentPage2.Text)))
+            pageMax = CInt(Math.Ceiling(total3 / CInt(tscPage2.Text)))
             'หน้าสุดท้าย
             If pageMax = 0 Then pageMax = 1
             'กรณีที่เรคคอร์ดบนหน้าสุดท้ายถูกลบตัวสุดท้ายออก ให้ย่นหน้าเข้ามา
