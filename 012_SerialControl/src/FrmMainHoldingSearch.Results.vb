@@ -9,6 +9,8 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
 
     Dim searchBasic As SearchBasic
     Dim searchAdvance As SearchAdvance
+    Dim listPageMax As Integer = 1
+    Dim listTotalRecord As Integer = 0
 
     Private Sub setKeyTypeAdv()
         cmsField.Items.Clear()
@@ -186,6 +188,7 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
                             If strError <> "" Then
                                 ' Exits mid-loop, leaving the rows added so far on screen.
                                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "05", formID, resultRecord, 1) & vbCrLf & strError, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                                Me.Cursor = Cursors.Default
                                 Exit Sub
                             End If
                             tn.Cells(ColHoldID.Name).Value = resultHoldID
@@ -365,9 +368,9 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
         ' Oracle substr is 1-based, so position 6 is MARC leader/05, the record status. Holdings
         ' whose status is 'd' (deleted) do not count as existing.
         strSQL &= "and a.bibid not in(select bibid from lib_srlmarcholding where substr(leader,6,1)<>'d')"
-        ' Only the first 24 characters of the 008 field are read from the LOB. A bib is left out
-        ' only when that whole text equals 's' or 'o'.
-        strSQL &= "and a.bibid not in(select nvl(bibid,'0') as bibid from (select bibid,dbms_lob.substr(subfield,24,1) as sub from lib_bibdirdf where tagid ='008')"
+        ' Only character 24 of the 008 field is read from the LOB. A bib is left out
+        ' only when that character equals 's' or 'o'.
+        strSQL &= "and a.bibid not in(select nvl(bibid,'0') as bibid from (select bibid,dbms_lob.substr(subfield,1,24) as sub from lib_bibdirdf where tagid ='008')"
         strSQL &= "where sub ='s' or sub ='o') order by lower(title)"
         strSQL &= ") a "
         ' Oracle numbers rows with rownum before ORDER BY takes effect at the same query level, so
@@ -390,9 +393,10 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
         strSQL &= "where a.mattypeid='2' and a.bibstatusid in (1, 2) and a.title is not null "
         strSQL &= "and a.bibid not in (select nvl(bibid,'0') from lib_item) "
         strSQL &= "and a.bibid not in(select bibid from lib_srlmarcholding where substr(leader,6,1)<>'d')"
-        strSQL &= "and a.bibid not in (select nvl(bibid,'0') as bibid from (select bibid,dbms_lob.substr(subfield,24,1) as sub from lib_bibdirdf where tagid ='008')"
+        strSQL &= "and a.bibid not in (select nvl(bibid,'0') as bibid from (select bibid,dbms_lob.substr(subfield,1,24) as sub from lib_bibdirdf where tagid ='008')"
         strSQL &= "where sub ='s' or sub ='o')"
         totalrec = dbExec.ExecuteScalar(strSQL)
+        listTotalRecord = totalrec
         For Each ritem As DataRow In rTable.Rows
             ' Values go in grid column order. The number cell is left empty because RowPrePaint
             ' fills it.
@@ -405,6 +409,7 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
         ' search paging buttons use.
         pageMax = Math.Ceiling(totalrec / pagemaxSize)
         If pageMax = 0 Then pageMax = 1
+        listPageMax = pageMax
         tslTotalPage.Text = "/ " & pageMax.ToString("#,##0")
         tstCurrentPage.Text = pageNo1.ToString("#,##0")
         ' Keeps the page box as wide as the "/ total" label.
@@ -472,7 +477,7 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
             Case sender Is tsbFirst1 : pageNo1 = 1 'ูตว่าก TRUE หรือ ไม่ ทั้งสองส่วน
             Case sender Is tsbPrev1 : pageNo1 -= 1
             Case sender Is tsbNext1 : pageNo1 += 1
-            Case sender Is tsbLast1 : pageNo1 = pageMax
+            Case sender Is tsbLast1 : pageNo1 = listPageMax
         End Select
         loadMainhold(pageNo1)
         Me.Cursor = Cursors.Default
@@ -483,7 +488,7 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
         If dgvMainHold.Rows.Count > 0 Then
             ' Clamps pageNo1 so that a larger page size does not leave it past the last page. This
             ' only happens when the list has rows.
-            pageMax = Math.Ceiling(totalRecord / CInt(tscPage1.Text))
+            pageMax = Math.Ceiling(listTotalRecord / CInt(tscPage1.Text))
             If pageMax = 0 Then pageMax = 1
             If pageMax < pageNo1 Then pageNo1 = pageMax
             loadMainhold(pageNo1)
