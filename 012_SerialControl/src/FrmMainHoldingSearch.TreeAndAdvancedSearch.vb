@@ -454,17 +454,18 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
 
     Private Sub cmsOperation_ItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles cmsOperation.ItemClicked
         Dim txtField As Control = TableLayoutPanel3.Controls("txtField" & Microsoft.VisualBasic.Right(CType(cmsOperation.Tag, Control).Name, 2))
+        Dim opText As String = e.ClickedItem.Text
         Select Case CType(txtField.Tag, AdvSearchFrom)
             Case AdvSearchFrom.eIsbn, AdvSearchFrom.eIssn, AdvSearchFrom.IntelSubject
                 ' These fields allow only = or <>. Any other choice is replaced by =.
-                If Not (e.ClickedItem.Text = "=" OrElse e.ClickedItem.Text = "<>") Then
-                    e.ClickedItem.Text = "="
+                If Not (opText = "=" OrElse opText = "<>") Then
+                    opText = "="
                 End If
         End Select
 
-        CType(cmsOperation.Tag, Control).Text = e.ClickedItem.Text
+        CType(cmsOperation.Tag, Control).Text = opText
 
-        Select Case e.ClickedItem.Text
+        Select Case opText
             ' Null tests take no value, so the value box is cleared. UpdateCommand accepts a blank
             ' value only with these two operators.
             Case "Is null", "Is not null"
