@@ -21,6 +21,7 @@ Partial Public Class FrmMainHoldingSearch
         Using Brush As New System.Drawing.SolidBrush(e.ForeColor)
             dgb.DrawString(text, If(value = "", BoldFont, Me.Font), Brush, CSng(e.Bounds.X), CSng(e.Bounds.Y))
         End Using
+        BoldFont.Dispose()
     End Sub
 
     Private Sub cmbType_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles cmbType.KeyDown
@@ -309,8 +310,9 @@ Partial Public Class FrmMainHoldingSearch
         If DirectCast(tgvSearch.Rows(e.RowIndex), TreeGridNode).Level > 1 Then Exit Sub
 
         Try
-            ' This reads searchBasic even during an advanced search. Any exception before
+            ' Only basic search results are highlighted. Any exception before
             ' e.Handled is set leaves the cell to default painting.
+            If Not isBasicSearch Then Exit Sub
             Select Case searchBasic.searchPart.searchType
                 Case SearchFrom.Field, SearchFrom.Crossref, SearchFrom.Phase, SearchFrom.MagCollection, SearchFrom.AuthorityAuthor, SearchFrom.AuthorityTitle, SearchFrom.AuthorityEmployee
                 Case Else
