@@ -9,6 +9,7 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
 
     Private Sub tgvSearch_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles tgvSearch.CellClick
         If tgvSearch.CurrentRow Is Nothing Then Exit Sub
+        If e.RowIndex = -1 Then Exit Sub
         Dim index As Integer = tgvSearch.CurrentRow.Index
         Dim BibID As String = ""
         Dim HoldID As String = ""
@@ -130,6 +131,7 @@ Partial Public NotInheritable Class FrmMainHoldingSearch
                 frm.WindowState = FormWindowState.Maximized
                 frm.Show()
             Case e.ClickedItem Is cmiDelete
+                If IsHandled(HoldID) Then Exit Sub
                 If MessageBox.Show("ท่านต้องการลบระเบียน MARC Holdings นี้ใช่หรือไม่ ?", "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     Fc.UpdateHold_DeleteHold(HoldID)
                     Fc.saveHistory(HoldID, 31)
