@@ -22,9 +22,15 @@ Partial Public NotInheritable Class FrmMainJindxSearch
                 ' Rows whose id starts with "b" never show the menu.
                 e.Cancel = True
             ElseIf CStr(Me.tgvSearch.CurrentRow.Cells("ColallId").Value).Substring(0, 1) = "h" Then 'มีทั้ง bib/item/index
+                Me.cmiEdit.Enabled = False
+                Me.cmiDelete.Enabled = False
+                Me.cmiHistory.Enabled = False
                 Me.cmiUpIdxflag.Enabled = True
             ElseIf CStr(Me.tgvSearch.CurrentRow.Cells("ColallId").Value).Substring(0, 1) = "c" Then 'มีแต่ bib
                 Me.cmiAdd.Enabled = True
+                Me.cmiEdit.Enabled = False
+                Me.cmiDelete.Enabled = False
+                Me.cmiHistory.Enabled = False
                 Me.cmiUpIdxflag.Enabled = True
             ElseIf CStr(Me.tgvSearch.CurrentRow.Cells("ColallId").Value).Substring(0, 1) = "j" Then 'มี bib/index
                 Me.cmiAdd.Enabled = False
