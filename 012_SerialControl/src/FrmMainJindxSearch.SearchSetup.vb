@@ -54,7 +54,7 @@ Partial Public NotInheritable Class FrmMainJindxSearch
         dt.Rows.Add(getMessage("a - ชื่อผู้แต่ง"), BelsaVik.SearchFrom.MENU_AUTHORS)
         dt.Rows.Add(getMessage("s - หัวเรื่อง"), BelsaVik.SearchFrom.MENU_SUBJECTS)
         dt.Rows.Add(getMessage("สืบค้นรหัส"), Nothing)
-        dt.Rows.Add("b- Bib ID", BelsaVik.SearchFrom.BIB_ID)
+        dt.Rows.Add("b - Bib ID", BelsaVik.SearchFrom.BIB_ID)
         dt.Rows.Add("i - ISSN", BelsaVik.SearchFrom.ISSNS)
         dt.Rows.Add("ID - Jmarc ID", BelsaVik.SearchFrom.JMARC_ID)
 
