@@ -36,7 +36,7 @@ Partial Public Class FrmMainJindxSearch
             Addjtitle = Addjtitle.Substring(0, Addjtitle.IndexOf("="))
         End If
 
-        If (dr("title").ToString.IndexOf(":") <> -1) Then
+        If (Addjtitle.IndexOf(":") <> -1) Then
             Addjtitle = Addjtitle.Substring(0, Addjtitle.IndexOf(":"))
         End If
         Addbibid = dr("bibid").ToString
@@ -286,7 +286,7 @@ Partial Public Class FrmMainJindxSearch
         AllMsg = ""
         checkinid = ""
         ' Guards against a grid with no current row.
-        If Me.tgvSearch.CurrentRow.Index = -1 Then Exit Sub
+        If Me.tgvSearch.CurrentRow Is Nothing OrElse Me.tgvSearch.CurrentRow.Index = -1 Then Exit Sub
         AllMsg &= getMessage("คุณต้องการยกเลิกการจัดทำบทความตั้งแต่ฉบับนี้ใช่หรือไม่ ?" & vbCrLf)
         AllMsg &= getMessage("- Yes หากต้องการยกเลิกตั้งแต่ฉบับนี้ " & vbCrLf)
         AllMsg &= getMessage("- No หากต้องการยกเลิกเฉพาะฉบับนี้")
