@@ -398,7 +398,7 @@ Public Class FrmEditCheck
         If lblC2L.Text = "(month)" And txtC2V.Text <> "" Then
             Dim prog As Regex
             T = txtC2V.Text
-            prog = New Regex("0[1-9]|1[012]")
+            prog = New Regex("^(0[1-9]|1[012])$")
             str = T.Split(Chr(&H2D), Chr(&H2F))
             If str(0) <> "" Then
                 For i As Integer = 0 To str.Length - 1

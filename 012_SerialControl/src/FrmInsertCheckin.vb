@@ -585,7 +585,7 @@ Public Class FrmInsertCheckin
             If lblC2L.Text = "(month)" Then
                 Dim Strs As String
                 Strs = CStr(txtC2V.Text)
-                Dim pattern As System.Text.RegularExpressions.Regex = New System.Text.RegularExpressions.Regex("0[1-9]|1[012]")
+                Dim pattern As System.Text.RegularExpressions.Regex = New System.Text.RegularExpressions.Regex("^(0[1-9]|1[012])$")
                 ' VB's And binds tighter than Or, so this reads (length <> 2 And contains "-") Or
                 ' contains "/". For example, "01-03" and "1/2" are split into parts. "01" is
                 ' matched whole in the next branch, and a single "1" falls to the Else and is
@@ -1029,7 +1029,7 @@ Public Class FrmInsertCheckin
         If lblC2L.Text = "(month)" And txtC2V.Text <> "" Then
             Dim Strs As String
             Strs = CStr(txtC2V.Text)
-            Dim pattern As System.Text.RegularExpressions.Regex = New System.Text.RegularExpressions.Regex("0[1-9]|1[012]")
+            Dim pattern As System.Text.RegularExpressions.Regex = New System.Text.RegularExpressions.Regex("^(0[1-9]|1[012])$")
 
             Dim values() As String = Strs.Split("-/".ToCharArray())
             If values(0) <> "" Then
