@@ -290,7 +290,7 @@ Public Class FrmBindData
                             Comm.Parameters.Add(New OracleParameter("p_itemid", DR1("itemid").ToString))
                             Comm.ExecuteNonQuery()
                         End While
-
+                        DR1.Close()
 
                     End While
                     DR.Close()
