@@ -342,7 +342,7 @@ Public Class FrmMergeCheck
         Comm = New OracleCommand("", db.Conn)
         Comm.BindByName = True
         strSQL = "select count(jmarcid) as Cnt from lib_srljmarcindex "
-        strSQL &= "where checkinid in (" & InList(Comm, Chk, "chk") & ") order by checkinid"
+        strSQL &= "where checkinid in (" & InList(Comm, Chk, "chk") & ")"
         Comm.CommandText = strSQL
         DR = Comm.ExecuteReader
         DR.Read()
@@ -426,7 +426,7 @@ Public Class FrmMergeCheck
         ' Counts only the index entries of the source records. The new record is not yet linked to
         ' any entries.
         strSQL = "select count(jmarcid) as Cnt from lib_srljmarcindex "
-        strSQL &= "where checkinid in (" & InList(Comm, aChk, "chk") & ") order by checkinid"
+        strSQL &= "where checkinid in (" & InList(Comm, aChk, "chk") & ")"
         Comm.CommandText = strSQL
         DR = Comm.ExecuteReader
         DR.Read()
