@@ -40,7 +40,7 @@ Public NotInheritable Class PrintMarcFrm
 
     Private Sub disablePageSetup(ctrl As Control)
         If TypeOf ctrl Is ToolStrip Then
-            Dim tsExport As ToolStripItem = (CType(ctrl, ToolStrip)).Items.Cast(Of ToolStripItem).First(Function(o) o.Name = "pageSetup")
+            Dim tsExport As ToolStripItem = (CType(ctrl, ToolStrip)).Items.Cast(Of ToolStripItem).FirstOrDefault(Function(o) o.Name = "pageSetup")
             If tsExport IsNot Nothing Then
                 CType(ctrl, ToolStrip).Items.Remove(tsExport)
             End If
@@ -51,7 +51,7 @@ Public NotInheritable Class PrintMarcFrm
 
             '=== The following code is used only for ToolStrip1 which is host by Form directly and add PageSetup option into ContextMenuStrip
             If ctrl.ContextMenuStrip IsNot Nothing Then
-                Dim ammendMenu As ToolStripItem = ctrl.ContextMenuStrip.Items.Cast(Of ToolStripItem).First(Function(o) o.Name = "m_pageSetupToolStripMenuItem")
+                Dim ammendMenu As ToolStripItem = ctrl.ContextMenuStrip.Items.Cast(Of ToolStripItem).FirstOrDefault(Function(o) o.Name = "m_pageSetupToolStripMenuItem")
                 If ammendMenu IsNot Nothing Then
                     ctrl.ContextMenuStrip.Items.Remove(ammendMenu)
                 End If
