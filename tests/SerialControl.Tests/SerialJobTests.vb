@@ -164,6 +164,18 @@ Public Class SerialJobTests
         checkin.Close()
     End Sub
 
+    ''' <summary>E01 (MCheckin's edit): moving an awaited issue's expected date 10 days with the shift option moves each later issue by 10 days too.</summary>
+    <Fact>
+    Public Sub ShiftingAnExpectedDateMovesEachLaterIssueByTheSameDays()
+        Dim edit As New SerialControl.FrmEditCheck(103, "h00000003")
+        Session.Find(Of CheckBox)(edit, "chkChange").Checked = True
+        Dim picker = Session.Find(Of DateTimePicker)(edit, "dtpExp")
+        picker.Value = picker.Value.AddDays(10)
+        Session.Answering("OK", Sub() Session.Raise(edit, "cmdOK_Click", Nothing, EventArgs.Empty))
+        Assert.Equal({"25670711", "25671011"}, {Scalar("select expectdate from lib_srlcheckin where checkinid=103"), Scalar("select expectdate from lib_srlcheckin where checkinid=104")})
+        edit.Dispose()
+    End Sub
+
     ''' <summary>The check-in window of a holding as cataloguing opens it (ItfMainCheckin), on its grid's tab.</summary>
     Private Shared Function OpenCheckIn(bib As String, hold As String) As Form
         Dim asm = GetType(SerialControl.FrmMenu).Assembly
