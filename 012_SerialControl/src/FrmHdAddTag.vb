@@ -101,8 +101,8 @@ Public Class FrmHdAddTag
     End Sub
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
-        ' An empty tag leaves the dialog open.
-        If Trim(tbxTag.Text) <> "" Then
+        ' An incomplete tag leaves the dialog open.
+        If Trim(tbxTag.Text).Length >= 3 Then
             DialogResult = Windows.Forms.DialogResult.OK
         End If
     End Sub
