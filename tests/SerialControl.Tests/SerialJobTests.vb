@@ -176,6 +176,22 @@ Public Class SerialJobTests
         edit.Dispose()
     End Sub
 
+    ''' <summary>E01: the check-in of a holding saved without its 853 pattern, so with no issues yet, opens.</summary>
+    <Fact>
+    Public Sub TheCheckInOfAHoldingWithoutAPatternOpens()
+        db.Execute("insert into lib_srlmarcholding (holdingid, bibid, leader, vdid, locationid, freqid) values ('h00000009', '7003', '00000ny   2200000   4500', 5, 1, 'q')")
+        db.Execute("insert into lib_srltaglist (holdingid, tagid, indicator1, indicator2, subfield, linenumber) values ('h00000009', '008', '', '', concat('6701014q    0   4001uutha0670101', chr(30)), 1)")
+        Try
+            Dim checkin As Form = Nothing
+            Dim said = Session.Answering("OK", Sub() checkin = OpenCheckIn("7003", "h00000009"))
+            Assert.Empty(said)
+            checkin.Close()
+        Finally
+            db.Execute("delete from lib_srltaglist where holdingid='h00000009'")
+            db.Execute("delete from lib_srlmarcholding where holdingid='h00000009'")
+        End Try
+    End Sub
+
     ''' <summary>The check-in window of a holding as cataloguing opens it (ItfMainCheckin), on its grid's tab.</summary>
     Private Shared Function OpenCheckIn(bib As String, hold As String) As Form
         Dim asm = GetType(SerialControl.FrmMenu).Assembly
