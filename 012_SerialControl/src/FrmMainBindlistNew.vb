@@ -404,6 +404,7 @@ Public NotInheritable Class FrmMainBindlistNew
     ' always ColBindnote.
     Select Case e.ColumnIndex
       Case 4
+        If DtgBindlist.CurrentRow Is Nothing Then Exit Select
         ' Ticks the row so it stays selected while the note is edited.
         DtgBindlist.CurrentRow.Cells("ColBindChk").Value = True
         Dim addnote As New FrmAddNote(CType(DtgBindlist.CurrentRow.Cells("ColCheckinid").Value, String))
