@@ -242,6 +242,7 @@ Partial Public NotInheritable Class FrmMainClaim
         ctarray = Fc.subSymbol(checkinID).Split(",")
         If checkinID.Length <> 0 Then
             For i As Integer = 0 To ctarray.Length - 1
+                CountType = ""
                 strSQL = "select claimcnt from lib_srlclaimlst where checkinid = :checkinid"
                 DB.OpenConn()
                 Comm = New OracleCommand(strSQL, DB.Conn)
@@ -253,8 +254,7 @@ Partial Public NotInheritable Class FrmMainClaim
                 If dr.HasRows = False Then
                     CountType = "1"
                 End If
-                ' An earlier claimcnt of 1 or 2 gives 2. Any other value keeps CountType from the
-                ' previous ID in the loop, because CountType is not reset per ID.
+                ' An earlier claimcnt of 1 or 2 gives 2. Any other value leaves CountType empty.
                 If dr.HasRows Then
                     If dr("claimcnt").ToString = "1" Then
                         CountType = "2"
