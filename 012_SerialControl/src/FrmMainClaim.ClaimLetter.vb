@@ -123,7 +123,7 @@ Partial Public NotInheritable Class FrmMainClaim
             CliamTitle &= "<table align=center style='font-face:Tahoma, Verdana, Segoe, sans-serif; font-size:16px' cellpadding=3 cellspacing=1 border=1>"
             CliamTitle &= "<tr valign=top bgcolor='#c0c0c0'>"
             CliamTitle &= "<td width=50 align=center><b><font style='font-face:Tahoma, Verdana, Segoe, sans-serif; font-size:14px'>ลำดับ</b></td>"
-            CliamTitle &= "<td width=400 align=center><b><font style='font-face:Tahoma, Verdana, Segoe, sans-serif font-size:14px'>ชื่อวารสาร</b></td>"
+            CliamTitle &= "<td width=400 align=center><b><font style='font-face:Tahoma, Verdana, Segoe, sans-serif; font-size:14px'>ชื่อวารสาร</b></td>"
             CliamTitle &= "<td width=100 align=center><b><font style='font-face:Tahoma, Verdana, Segoe, sans-serif; font-size:14px'>ISSN</b></td>"
             CliamTitle &= "<td width=250 align=center><b><font style='font-face:Tahoma, Verdana, Segoe, sans-serif; font-size:14px'>ข้อมูลตัวเล่ม</b></td></tr>"
 
