@@ -104,6 +104,7 @@ Partial Public NotInheritable Class FrmMainClaim
         If Message1 Is Nothing Then Exit Sub
         ' Each underscore in message1 starts a new paragraph indented by ten non-breaking spaces.
         ' For example, "A_B" gives "A<p>" followed by ten &nbsp; and then "B".
+        strMessage2 = Date.Today.ToLongDateString()
         Dim strMessage13 As String = Message1.Replace("_", "<p> &nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;&nbsp;")
         Head3 = "<center><img src=" & PICURL & " height=110 width=85></center>" 'logo 
         Head3 &= "<p><font style='font-face:Tahoma, Verdana, Segoe, sans-serif; font-size:14px'>" & xSubject & "<br>" 'ชื่อเรื่อง
