@@ -101,19 +101,20 @@ Partial Public NotInheritable Class FrmMainJindxSearch
 
     Private Sub cmsOperation_ItemClicked(ByVal sender As Object, ByVal e As ToolStripItemClickedEventArgs) Handles cmsOperation.ItemClicked
         Dim fld As Control = Me.TableLayoutPanel3.Controls("txtField" & Strings.Right(CType(Me.cmsOperation.Tag, Control).Name, 2))
+        Dim opText As String = e.ClickedItem.Text
 
         Select Case CType(fld.Tag, AdvSearchFrom)
             Case AdvSearchFrom.AgencyArabic, AdvSearchFrom.AgencyEnglish, AdvSearchFrom.AgencyThai
                 ' Agency fields accept only "=" or "<>". Any other choice is replaced with "=".
-                If e.ClickedItem.Text <> "=" AndAlso e.ClickedItem.Text <> "<>" Then
-                    e.ClickedItem.Text = "="
+                If opText <> "=" AndAlso opText <> "<>" Then
+                    opText = "="
                 End If
         End Select
 
 
-        CType(Me.cmsOperation.Tag, Control).Text = e.ClickedItem.Text
+        CType(Me.cmsOperation.Tag, Control).Text = opText
 
-        Select Case e.ClickedItem.Text
+        Select Case opText
             ' The null tests take no value, so the row's value is cleared.
             Case "Is null", "Is not null"
                 Dim val As Control = Me.TableLayoutPanel3.Controls("txtValue" & Strings.Right(CType(Me.cmsOperation.Tag, Control).Name, 2))
