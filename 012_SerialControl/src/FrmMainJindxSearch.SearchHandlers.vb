@@ -155,6 +155,7 @@ Partial Public NotInheritable Class FrmMainJindxSearch
         Using sb As New SolidBrush(e.ForeColor)
             e.Graphics.DrawString(displaytext, If(internalvalue = "", bfont, Me.Font), sb, e.Bounds.X, e.Bounds.Y)
         End Using
+        bfont.Dispose()
     End Sub
 
     ''' <summary>
