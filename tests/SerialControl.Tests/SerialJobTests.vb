@@ -363,6 +363,30 @@ Public Class SerialJobTests
     End Sub
 
     ''' <summary>
+    ''' E06: a claimed issue whose caption has a fourth enumeration level ($d) is listed in the claim
+    ''' history with it.
+    ''' </summary>
+    <Fact>
+    Public Sub TheClaimHistoryListsAnIssueWithAFourthLevel()
+        db.Execute("insert into lib_srltaglist (holdingid, tagid, subfield, linenumber) values ('h00000001', '853', concat(chr(31), 'av. ', chr(31), 'dpt. ', chr(30)), 9)")
+        db.Execute("insert into lib_srlcheckin (checkinid, holdingid, expectdate, issuetype, checkstatus, tagline, enumlev1, enumlev4, orderno) values (901, 'h00000001', '25680115', 26, 31, 9, '13', '2', 901)")
+        db.Execute("insert into lib_srlclaimlst (claimlstid, checkinid, emailflag, printflag, claimcnt) values ('C00000000', 901, '0', '1', 1)")
+        db.Execute("insert into lib_srlclaimhistory (claimlstid, dateact, timeact, officerid, locationid, vdid) values ('C00000000', :d, '100000', 1, 1, 5)", New SQLParam(":d", BelsaVik.Dates.DateTime.GetServerDateTime("yyyyMMdd", True)))
+        Try
+            Dim claim = Session.OpenFromMenu(menu, "nodeClaim")
+            Session.Find(Of TabControl)(claim, "TabClaim").SelectedIndex = 2
+            Dim row = Session.Find(Of DataGridView)(claim, "dtgSearch").Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColCChkID").Value) = "901")
+            Assert.Contains("pt. 2", CStr(row.Cells("ColIssue").Value))
+            claim.Close()
+        Finally
+            db.Execute("delete from lib_srlclaimhistory where claimlstid='C00000000'")
+            db.Execute("delete from lib_srlclaimlst where claimlstid='C00000000'")
+            db.Execute("delete from lib_srlcheckin where checkinid=901")
+            db.Execute("delete from lib_srltaglist where holdingid='h00000001' and linenumber=9")
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' E07: the dashboard the home window creates from the module counts the late issues (one more
     ''' falls late) and opens the claims from their row.
     ''' </summary>
