@@ -495,6 +495,7 @@ Partial Public Class FrmPOAcqMain
     End Sub
 
     Private Sub dgvPriority_DoubleClick(sender As Object, e As System.EventArgs) Handles dgvPriority.DoubleClick
+        If dgvPriority.CurrentRow Is Nothing Then Return
         Me.Cursor = Cursors.WaitCursor
         ' The dialog's result is not acted on, so the priority grid is not reloaded afterwards.
         Dim frmPrio As New FrmPOACQPriority(Me.dgvPriority.CurrentRow.Cells("PRIOID").Value.ToString, 2)
@@ -506,6 +507,7 @@ Partial Public Class FrmPOAcqMain
     End Sub
 
     Private Sub dgvAcqPosition_DoubleClick(sender As Object, e As System.EventArgs) Handles dgvAcqPosition.DoubleClick
+        If dgvAcqPosition.CurrentRow Is Nothing Then Return
         Me.Cursor = Cursors.WaitCursor
         ' As with priorities, the position grid is not reloaded after this dialog closes.
         Dim frmPos As New FrmPOACQPOSITION(Me.dgvAcqPosition.CurrentRow.Cells("POSITIONID").Value.ToString, 2)
