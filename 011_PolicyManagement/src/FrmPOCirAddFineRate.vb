@@ -402,7 +402,7 @@ Public Class FrmPOCirAddFineRate
                 DialogResult = Windows.Forms.DialogResult.OK
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             Me.Cursor = Cursors.Default
             System.Windows.Forms.Application.DoEvents()

@@ -397,6 +397,7 @@ Public Class FrmPOCirAddMaxOccup
                 Me.DialogResult = Windows.Forms.DialogResult.OK
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             Me.Cursor = Cursors.Default
             System.Windows.Forms.Application.DoEvents()

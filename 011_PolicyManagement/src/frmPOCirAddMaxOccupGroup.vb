@@ -371,6 +371,7 @@ Public Class FrmPOCirAddMaxOccupGroup
                 Me.DialogResult = Windows.Forms.DialogResult.OK
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             Me.Cursor = Cursors.Default
             Application.DoEvents()
