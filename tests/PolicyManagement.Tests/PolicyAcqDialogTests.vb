@@ -69,4 +69,16 @@ Partial Public Class PolicyJobTests
         Assert.Equal({"กรุณาระบุวงเงินการจัดซื้อกรณีเร่งด่วน (เบิกเงินสด)มากกว่า 0"}, said)
         form.Close()
     End Sub
+
+    <Fact>
+    Public Sub M17_AClaimPeriodTooLargeForANumberKeepsTheStoredOne()
+        Dim kept = Scalar("select claimperiod from lib_acqclaimpolicy where claimtype='book'")
+        Dim form = Open("mnuPOAcq")
+        Session.Find(Of TabControl)(form, "TCPOACQMain").SelectedTab = Session.Find(Of TabPage)(form, "tpCashPolicy")
+        Session.Find(Of TabControl)(form, "tabSubCash").SelectedTab = Session.Find(Of TabPage)(form, "tbClaim")
+        Session.Find(Of TextBox)(form, "txtClaimPeriod").Text = "99999999999999999999"
+        Session.Answering("Yes", Sub() Session.Find(Of Button)(form, "cmdAddClaimA").PerformClick())
+        Assert.Equal(kept, Scalar("select claimperiod from lib_acqclaimpolicy where claimtype='book'"))
+        form.Close()
+    End Sub
 End Class
