@@ -251,7 +251,8 @@ Public Class FrmPOCirAddBlock
     ''' single row changes.
     ''' </summary>
     Private Sub dgvLocation_Click(sender As Object, e As EventArgs) Handles dgvLocation.Click
-        If dgvLocation.RowCount > 0 Then
+        Dim pt As System.Drawing.Point = dgvLocation.PointToClient(Control.MousePosition)
+        If dgvLocation.RowCount > 0 AndAlso dgvLocation.HitTest(pt.X, pt.Y).RowIndex >= 0 Then
             If CBool(dgvLocation.CurrentRow.Cells("ColCheck1").Value) Then
                 dgvLocation.CurrentRow.Cells("ColCheck1").Value = False
             Else
@@ -261,7 +262,8 @@ Public Class FrmPOCirAddBlock
     End Sub
 
     Private Sub dgvPatrontype_Click(sender As Object, e As EventArgs) Handles dgvPatrontype.Click
-        If dgvPatrontype.RowCount > 0 Then
+        Dim pt As System.Drawing.Point = dgvPatrontype.PointToClient(Control.MousePosition)
+        If dgvPatrontype.RowCount > 0 AndAlso dgvPatrontype.HitTest(pt.X, pt.Y).RowIndex >= 0 Then
             If CBool(dgvPatrontype.CurrentRow.Cells("ColCheck2").Value) Then
                 dgvPatrontype.CurrentRow.Cells("ColCheck2").Value = False
             Else
@@ -271,7 +273,8 @@ Public Class FrmPOCirAddBlock
     End Sub
 
     Private Sub dgvBlockcode_Click(sender As Object, e As EventArgs) Handles dgvBlockcode.Click
-        If dgvBlockcode.RowCount > 0 Then
+        Dim pt As System.Drawing.Point = dgvBlockcode.PointToClient(Control.MousePosition)
+        If dgvBlockcode.RowCount > 0 AndAlso dgvBlockcode.HitTest(pt.X, pt.Y).RowIndex >= 0 Then
             If CBool(dgvBlockcode.CurrentRow.Cells("ColCheck3").Value) Then
                 dgvBlockcode.CurrentRow.Cells("ColCheck3").Value = False
             Else

@@ -310,7 +310,8 @@ Public Class FrmPOCirAddFineRate
     End Sub
 
     Private Sub dgvPatrontype_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvPatrontype.Click
-        If dgvPatrontype.RowCount > 0 Then
+        Dim pt As System.Drawing.Point = dgvPatrontype.PointToClient(Control.MousePosition)
+        If dgvPatrontype.RowCount > 0 AndAlso dgvPatrontype.HitTest(pt.X, pt.Y).RowIndex >= 0 Then
             If CType(dgvPatrontype.CurrentRow.Cells("ColCheck2").Value, Boolean) = True Then
                 dgvPatrontype.CurrentRow.Cells("ColCheck2").Value = False
             Else
@@ -320,7 +321,8 @@ Public Class FrmPOCirAddFineRate
     End Sub
 
     Private Sub dgvItemclass_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvItemclass.Click
-        If dgvItemclass.RowCount > 0 Then
+        Dim pt As System.Drawing.Point = dgvItemclass.PointToClient(Control.MousePosition)
+        If dgvItemclass.RowCount > 0 AndAlso dgvItemclass.HitTest(pt.X, pt.Y).RowIndex >= 0 Then
             If CType(dgvItemclass.CurrentRow.Cells("ColCheck3").Value, Boolean) = True Then
                 dgvItemclass.CurrentRow.Cells("ColCheck3").Value = False
             Else

@@ -289,7 +289,8 @@ Public Class FrmPOCirAddMaxOccupGroup
     ''' flips the current row's tick instead.
     ''' </summary>
     Private Sub dgvLocation_Click(sender As Object, e As System.EventArgs) Handles dgvLocation.Click
-        If dgvLocation.RowCount > 0 Then
+        Dim pt As System.Drawing.Point = dgvLocation.PointToClient(Control.MousePosition)
+        If dgvLocation.RowCount > 0 AndAlso dgvLocation.HitTest(pt.X, pt.Y).RowIndex >= 0 Then
             ' CBool turns the "False" string the Load_ methods store, and an unset cell, into
             ' False. So the first click on any row ticks it.
             If CBool(dgvLocation.CurrentRow.Cells("ColCheck1").Value) Then
@@ -300,7 +301,8 @@ Public Class FrmPOCirAddMaxOccupGroup
         End If
     End Sub
     Private Sub dgvPatrontype_Click(sender As Object, e As System.EventArgs) Handles dgvPatrontype.Click
-        If dgvPatrontype.RowCount > 0 Then
+        Dim pt As System.Drawing.Point = dgvPatrontype.PointToClient(Control.MousePosition)
+        If dgvPatrontype.RowCount > 0 AndAlso dgvPatrontype.HitTest(pt.X, pt.Y).RowIndex >= 0 Then
             If CBool(dgvPatrontype.CurrentRow.Cells("ColCheck2").Value) Then
                 dgvPatrontype.CurrentRow.Cells("ColCheck2").Value = False
             Else
@@ -309,7 +311,8 @@ Public Class FrmPOCirAddMaxOccupGroup
         End If
     End Sub
     Private Sub dgvItemclass_Click(sender As Object, e As System.EventArgs) Handles dgvItemclass.Click
-        If dgvItemclass.RowCount > 0 Then
+        Dim pt As System.Drawing.Point = dgvItemclass.PointToClient(Control.MousePosition)
+        If dgvItemclass.RowCount > 0 AndAlso dgvItemclass.HitTest(pt.X, pt.Y).RowIndex >= 0 Then
             If CBool(dgvItemclass.CurrentRow.Cells("ColCheck3").Value) Then
                 dgvItemclass.CurrentRow.Cells("ColCheck3").Value = False
             Else
