@@ -345,7 +345,9 @@ Public Class FrmHoliday
                 End Try
             End If
         End With
-        CirEditDuedate(newHolDate, unionLocation)
+        If Me.DialogResult = Windows.Forms.DialogResult.OK Then
+            CirEditDuedate(newHolDate, unionLocation)
+        End If
     End Sub
     Private Sub load_location()
         Dim linenum As Integer = 4
