@@ -625,7 +625,7 @@ Public Class UcPOCirPatron
                     txtPage.Text = Math.Abs(pageMax).ToString("#,##0")
                 End If
                 pageNo = CInt(txtPage.Text)
-                Call Load_PatronPolicy(POType.location)
+                Call Load_PatronPolicy(If(rdb13.Checked, POType.pttype, POType.location), Convert.ToString(cmb1.SelectedValue))
             Else
                 ' Text that is not a number is replaced by the current page number.
                 txtPage.Text = pageNo.ToString("#,##0")
@@ -644,7 +644,7 @@ Public Class UcPOCirPatron
             pageNo = 1
             Cursor = Cursors.WaitCursor
 
-            Call Load_PatronPolicy(POType.location)
+            Call Load_PatronPolicy(If(rdb13.Checked, POType.pttype, POType.location), Convert.ToString(cmb1.SelectedValue))
 
         Catch ex As Exception
         Finally
