@@ -202,6 +202,8 @@ namespace Oracle.ManagedDataAccess.Client
                         case "instr": call = a.Count > 2 ? "locate(" + a[1] + ", " + a[0] + ", " + a[2] + ")" : "instr(" + Pad(a, 2) + ")"; break;
                         case "regexp_substr":
                             call = a.Count > 2 ? "ora_regexp_substr(" + string.Join(", ", a.Take(2).Concat(new[] { a[2], a.Count > 3 ? a[3] : "1" })) + ")" : "regexp_substr(" + Pad(a, 2) + ")";
+                            // A sixth argument takes that parenthesised subexpression of the match.
+                            if (a.Count > 5) call = "regexp_replace(" + call + ", concat('^(?:', " + a[1] + ", ')$'), concat(chr(92), " + a[5] + "))";
                             break;
                         case "regexp_replace":
                             // Oracle's replacement may be left out or NULL: the matches are removed.
