@@ -301,6 +301,15 @@ Partial Public Class PolicyJobTests
     End Sub
 
     <Fact>
+    Public Sub M09_ABranchMailSettingWithNoPasswordKeepsItsSsl()
+        db.Execute("update lib_location set smtp='mail.elverix.ac.th', sendmailauth='587;False;library@elverix.ac.th;;True;' where locationid=2")
+        Dim smtp As PolicyManagement.UcSMTPsetting = Nothing
+        Assert.Empty(Session.Answering("OK", Sub() smtp = New PolicyManagement.UcSMTPsetting("2")))
+        Assert.Equal("", Session.Find(Of TextBox)(smtp, "txtpwd").Text)
+        Assert.True(Session.Find(Of CheckBox)(smtp, "chkssl").Checked)
+    End Sub
+
+    <Fact>
     Public Sub M13_ASip2MessageIsChangedInTheChosenLanguage()
         Dim form = Open("mnuPOCirSip2")
         Dim language = CType(Item(form, "tscLanguage"), ToolStripComboBox)
