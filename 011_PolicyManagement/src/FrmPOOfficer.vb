@@ -530,7 +530,7 @@ Public Class FrmPOOfficer
             str &= " from "
             str &= "   (select m.prefixid ,    f.offgrpid,"
             str &= "    m.fnamethai    || ' '  || m.lnamethai as officername,"
-            str &= "    m.fnameeng    || ' ' || m.lnameeng as officernameeng,"
+            str &= "    nvl(m.fnameeng,m.fnamethai) || ' ' || nvl(m.lnameeng,m.lnamethai) as officernameeng,"
             str &= "    f.officerid, f.username, u.ipaddress,"
             str &= "    u.logindate, u.logintime, c.computername,c.locationid "
             str &= "   from lib_useronline u,"
