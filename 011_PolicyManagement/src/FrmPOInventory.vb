@@ -633,7 +633,8 @@ Public Class FrmPOInventory
 
     '----------Floor building----------
     Private Sub tscFLocation_SelectionChangeCommitted(ByVal s As System.Object, ByVal e As System.EventArgs)
-        Dim dtFloor2 As DataTable = loadFloor(tscFLocation.ComboBox.SelectedValue).Copy
+        Dim dtFloor2 As DataTable = loadFloor(tscFLocation.ComboBox.SelectedValue)?.Copy
+        If dtFloor2 Is Nothing Then Exit Sub
         ' A new typed table each time, so rows from the previous location are dropped. Merging
         ' into the typed table lets the grid handlers cast DataBoundItem rows to InvFloorRow.
         dtFloor = New DsInv.InvFloorDataTable
@@ -729,7 +730,8 @@ Public Class FrmPOInventory
     Private Sub tscCLocation_SelectionChangeCommitted(ByVal s As System.Object, ByVal e As System.EventArgs)
         ' The case-tab floor combo binds a plain table. With no floors, the case grid is cleared
         ' instead of loading cases for a missing floor.
-        Dim dtFloor As DataTable = loadFloor(tscCLocation.ComboBox.SelectedValue).Copy
+        Dim dtFloor As DataTable = loadFloor(tscCLocation.ComboBox.SelectedValue)?.Copy
+        If dtFloor Is Nothing Then Exit Sub
         tscCFloor.ComboBox.DisplayMember = "floorname"
         tscCFloor.ComboBox.ValueMember = "floorid"
         tscCFloor.ComboBox.DataSource = dtFloor
@@ -740,7 +742,8 @@ Public Class FrmPOInventory
         End If
     End Sub
     Private Sub tscCFloor_SelectionChangeCommitted(ByVal s As System.Object, ByVal e As System.EventArgs)
-        Dim dtCase2 As DataTable = loadCase(tscCFloor.ComboBox.SelectedValue).Copy
+        Dim dtCase2 As DataTable = loadCase(tscCFloor.ComboBox.SelectedValue)?.Copy
+        If dtCase2 Is Nothing Then Exit Sub
         ' Same rebuild as for floors; the delete and click handlers cast bound rows to InvCaseRow.
         dtCase = New DsInv.InvCaseDataTable
         If dtCase2.Rows.Count > 0 Then
@@ -843,7 +846,8 @@ Public Class FrmPOInventory
 
     '----------Shelf building----------
     Private Sub tscSLocation_SelectionChangeCommitted(ByVal s As System.Object, ByVal e As System.EventArgs)
-        Dim dtFloor As DataTable = loadFloor(tscSLocation.ComboBox.SelectedValue).Copy
+        Dim dtFloor As DataTable = loadFloor(tscSLocation.ComboBox.SelectedValue)?.Copy
+        If dtFloor Is Nothing Then Exit Sub
         tscSFloor.ComboBox.DisplayMember = "floorname"
         tscSFloor.ComboBox.ValueMember = "floorid"
         tscSFloor.ComboBox.DataSource = dtFloor
@@ -854,7 +858,8 @@ Public Class FrmPOInventory
         End If
     End Sub
     Private Sub tscSFloor_SelectionChangeCommitted(ByVal s As System.Object, ByVal e As System.EventArgs)
-        Dim dtCase As DataTable = loadCase(tscSFloor.ComboBox.SelectedValue).Copy
+        Dim dtCase As DataTable = loadCase(tscSFloor.ComboBox.SelectedValue)?.Copy
+        If dtCase Is Nothing Then Exit Sub
         tscSCase.ComboBox.DisplayMember = "invbcname"
         tscSCase.ComboBox.ValueMember = "invbcid"
         tscSCase.ComboBox.DataSource = dtCase
@@ -865,7 +870,8 @@ Public Class FrmPOInventory
         End If
     End Sub
     Private Sub tscSCase_SelectionChangeCommitted(ByVal s As System.Object, ByVal e As System.EventArgs)
-        Dim dt As DataTable = loadShelf(tscSCase.ComboBox.SelectedValue).Copy
+        Dim dt As DataTable = loadShelf(tscSCase.ComboBox.SelectedValue)?.Copy
+        If dt Is Nothing Then Exit Sub
         ' Same rebuild as for floors; the handlers cast bound rows to InvShelfRow.
         dtShelf = New DsInv.InvShelfDataTable
 
@@ -1098,7 +1104,7 @@ Public Class FrmPOInventory
             Dim page As Integer
             If Integer.TryParse(tstPageNo.Text, Globalization.NumberStyles.Number, Nothing, page) Then
                 If pageNo <> page Then
-                    pageNo = page
+                    pageNo = Math.Max(1, page)
                     NavigatePage()
                 End If
             Else
