@@ -48,12 +48,20 @@ Public Class FrmPOItemClass
         If filterSQL <> "" Then
             strSQL &= "where " & filterSQL
         End If
-        totalRecord = CInt(db.GetResult(strSQL))
+        Dim strCount As String = db.GetResult(strSQL)
         strError = db.GetError
         If strError <> "" Then
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 1, "1") & vbNewLine & strError, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return
         End If
+        totalRecord = CInt(strCount)
+
+        '--- คำนวณจำนวน page ---
+        pageMax = CInt(Math.Ceiling(totalRecord / perPage))
+        ' With 31 records at 15 per page this gives 3 pages. Zero records still count as one page,
+        ' so the label reads "1 / 1" and pageNo never drops to 0.
+        If pageMax = 0 Then pageMax = 1
+        If pageMax < pageNo Then pageNo = pageMax
 
         'Query Data
 
@@ -79,13 +87,6 @@ Public Class FrmPOItemClass
                 Return
             End If
         End If
-
-        '--- คำนวณจำนวน page ---
-        pageMax = CInt(Math.Ceiling(totalRecord / perPage))
-        ' With 31 records at 15 per page this gives 3 pages. Zero records still count as one page,
-        ' so the label reads "1 / 1" and pageNo never drops to 0.
-        If pageMax = 0 Then pageMax = 1
-        If pageMax < pageNo Then pageNo = pageMax
 
         For Each dr As DataRow In dt.Rows
             dgvItemClass.Rows.Add(1)
