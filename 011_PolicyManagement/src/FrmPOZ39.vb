@@ -35,12 +35,13 @@ Public Class FrmPOZ39
         tsbZAdd.Enabled = True : tsbZDel.Enabled = False
 
         strSQL = "select count(serverid) from lib_zserver"
-        totalRecord = CInt(db.GetResult(strSQL))
+        Dim strCount As String = db.GetResult(strSQL)
         err_msg = db.GetError
         If err_msg <> "" Then
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 1, "1") & vbNewLine & err_msg, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return
         End If
+        totalRecord = CInt(strCount)
 
         ' Integer "/" gives a Double, so Ceiling rounds partial pages up: 31 records at 15 per
         ' page gives 3 pages. An empty table gives 0, which is raised to 1 so page "1 / 1" still
