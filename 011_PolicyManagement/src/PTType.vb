@@ -36,7 +36,7 @@ Public Class PTType
 
     Public ReadOnly Property PTTypeID() As String
         Get
-            Return TypeID.ToString
+            Return TypeID
         End Get
     End Property
     ''' <summary>
