@@ -150,6 +150,22 @@ Partial Public Class PolicyJobTests
     End Sub
 
     <Fact>
+    Public Sub M05_APatronTypeOfAGroupAfterAnIdGapIsSavedInThatGroup()
+        Dim name As String = "Type " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim gid = Scalar("select nvl(max(ptgid), 0) + 5 from lib_ptgroup")
+        db.Execute("insert into lib_ptgroup (ptgid, ptgnamethai, ptgnameeng, ptgstatus) values (:g, :n, :e, 1)", New SQLParam(":g", gid), New SQLParam(":n", name), New SQLParam(":e", name))
+        db.Execute("insert into lib_pttype (pttypeid, pttypenamethai, pttypenameeng, pttypestatus, ptgid) values (lib_pttype_seq.nextval, :n, :e, '1', :g)", New SQLParam(":n", name), New SQLParam(":e", name), New SQLParam(":g", gid))
+        Dim type As New PolicyManagement.FrmPatrontype(Scalar("select pttypeid from lib_pttype where pttypenamethai=:n", New SQLParam(":n", name)), 3)
+        Session.Answering("OK", Sub()
+                                    type.Show()
+                                    Session.Find(Of Button)(type, "btnPTTypeSave").PerformClick()
+                                End Sub)
+        Assert.Equal(DialogResult.OK, type.DialogResult)
+        Assert.Equal(gid, Scalar("select ptgid from lib_pttype where pttypenamethai=:n", New SQLParam(":n", name)))
+        type.Close()
+    End Sub
+
+    <Fact>
     Public Sub M05_APositionIsAddedToALine()
         Dim name As String = "Position " & Guid.NewGuid.ToString("N").Substring(0, 6)
         Dim position As New PolicyManagement.FrmPosition("", 1)
