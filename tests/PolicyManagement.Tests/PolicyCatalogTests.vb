@@ -139,6 +139,17 @@ Partial Public Class PolicyJobTests
     End Sub
 
     <Fact>
+    Public Sub M23_AnAttributeEditedToATypeTheServerHasIsRefused()
+        Dim attr As New PolicyManagement.FrmZ39Attribute(New Dictionary(Of String, String) From {{"Title", "4"}, {"Author", "1003"}}, "Title")
+        attr.Show()
+        Dim type = Session.Find(Of ComboBox)(attr, "cboAttribute")
+        type.SelectedIndex = type.FindStringExact("Author")
+        Assert.Single(Session.Answering("OK", Sub() Session.Find(Of Button)(attr, "btnSuccess").PerformClick()))
+        Assert.NotEqual(DialogResult.OK, attr.DialogResult)
+        attr.Close()
+    End Sub
+
+    <Fact>
     Public Sub M24_AnRdaAbbreviationIsAddedOnce()
         Dim abbr As String = "ab" & Guid.NewGuid.ToString("N").Substring(0, 4)
         Dim form = Open("mnuRDAAbbr")
