@@ -125,10 +125,14 @@ Public Class FrmPOSrlBinding
             If MessageBox.Show(msg2, "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                 strSQL = "delete from LIB_SRLBINDINGPARAMETER where locationid=:locationid"
                 DbExecute.OpenConn(Nothing)
-                Comm = New OracleCommand(strSQL, DbExecute.Conn)
-                Comm.Parameters.Add(New OracleParameter("locationid", dr.Key))
-                Comm.ExecuteNonQuery()
-                DbExecute.CloseConn(Nothing)
+                Try
+                    Comm = New OracleCommand(strSQL, DbExecute.Conn)
+                    Comm.Parameters.Add(New OracleParameter("locationid", dr.Key))
+                    Comm.ExecuteNonQuery()
+                Finally
+                    If Comm IsNot Nothing Then Comm.Dispose()
+                    DbExecute.CloseConn(Nothing)
+                End Try
                 loadAllPara()
             Else
                 For Each gvr As DataGridViewRow In dgvSetBindPara.Rows

@@ -105,9 +105,13 @@ Public Class FrmPOSrlChkStatus
                     If db.OpenConn Then
                         strSQL = "delete from LIB_SRLSTATUS where SRLSTSID = :stsId"
                         Comm = New OracleCommand(strSQL, db.Conn)
-                        Comm.Parameters.Add(New OracleParameter("stsId", m.Key))
-                        Comm.ExecuteNonQuery()
-                        db.CloseConn()
+                        Try
+                            Comm.Parameters.Add(New OracleParameter("stsId", m.Key))
+                            Comm.ExecuteNonQuery()
+                        Finally
+                            Comm.Dispose()
+                            db.CloseConn()
+                        End Try
                     End If
             End Select
 
