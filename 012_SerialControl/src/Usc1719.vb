@@ -29,6 +29,7 @@ Public Class Usc1719
             TxtNum.Text = Format(CInt(TxtNum.Text), "000")
         Else
             MessageBox.Show(" ระบุเป็นตัวเลข", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            TxtNum.Text = ""
         End If
     End Sub
 End Class
