@@ -1704,6 +1704,7 @@ Public Class SRLFunction
             If Lang = "tha" Then Y = (CInt(Y) - 543).ToString
             For Each m As String In Month.Replace(" ", "").Split("/"c)
                 Dim WeekCount As Integer = 0
+                dstm = 1
                 Do While True
                     Dim dates As String = ""
                     For Each d As String In Day.Replace(" ", "").Split("/"c)
@@ -1816,12 +1817,11 @@ Public Class SRLFunction
     ''' </summary>
     Public Sub UpdateLeader(ByVal HoldID As String)   'for update leader in handler ติดงานกับ ประมวลผล2
         Dim leader As String = genLeader(HoldID)
+        If leader Is Nothing Then Exit Sub
         strSQL = "update lib_srlmarcholding set leader = :Leader where holdingid=:HoldID"
         Dim data As New DbExecute()
 
         If data.OpenConn() Then
-            ' If genLeader returned Nothing after an error, NewCommand binds DBNull and the leader
-            ' becomes NULL.
             Comm = NewCommand(strSQL, data.Conn, "Leader", leader, "HoldID", HoldID)
             Comm.ExecuteNonQuery()
             data.CloseConn()
