@@ -53,6 +53,22 @@ Partial Public Class PolicyJobTests
     End Sub
 
     <Fact>
+    Public Sub M16_WhenTheLastPagesPatternIsDeletedThePageBeforeIsListed()
+        For i = 1 To 21 - CInt(Scalar("select count(*) from lib_srltemplate")) Mod 20
+            db.Execute("insert into lib_srltemplate (tmpid, tmpname, tmpdata, tmptagid) values (:i, :n, 'a', 853)", New SQLParam(":i", CStr(9000 + i)), New SQLParam(":n", "zz pattern " & i.ToString("00")))
+        Next
+        Dim form = Open("mnuSrlPattag")
+        Session.Raise(form, "Navigate_Click", Item(form, "tsbLast"), EventArgs.Empty)
+        Dim grid = Session.Find(Of DataGridView)(form, "dgvPattern")
+        ' The tick box is the current cell, open for editing, which would commit its own value.
+        grid.CurrentCell = grid.Rows(0).Cells("ColPtName")
+        grid.Rows(0).Cells("ColPtChk").Value = True
+        Session.Answering("Yes", Sub() Item(form, "TsPtdel").PerformClick())
+        Assert.Equal(20, grid.Rows.Count)
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub M20_AFloorNamedTwiceInABranchIsRefusedAndTheFirstIsListed()
         Dim name As String = "Floor " & Guid.NewGuid.ToString("N").Substring(0, 6)
         Dim form = Open("mnuPOInv")
