@@ -68,7 +68,7 @@ Partial Public NotInheritable Class AuthFrmUCLink
                     Oda.Close()
                 End If
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
             ' An empty status also covers an auth_id with no record. The heading row is still
@@ -187,7 +187,7 @@ Partial Public NotInheritable Class AuthFrmUCLink
                 Oda.Close()
 
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
             db.CloseConn(Conn)
         End If
