@@ -179,9 +179,10 @@ Public Class AuthFrmLink
         ' pieces.
         sub_values = check_auth_content.Split(Subfieldcode)
         Dim cc As String = ""
-        ' The loop starts at 1 to drop any text before the first delimiter. Each piece needs at
-        ' least two characters, the code letter and one more, or Substring(1, 1) throws.
+        ' The loop starts at 1 to drop any text before the first delimiter. Pieces shorter than
+        ' two characters, the code letter and one more, are skipped.
         For i As Integer = 1 To sub_values.Length - 1
+            If sub_values(i).Length < 2 Then Continue For
             Dim start_subfield As String = sub_values(i).Substring(1, 1).ToUpper.ToString
             Dim sub_content As String = sub_values(i).Substring(2).ToString
             If i = sub_values.Length - 1 Then
