@@ -43,6 +43,7 @@ Public NotInheritable Class Usc006BkContent
                 MessageBox.Show(strError, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return
             End If
+            Return
         End If
 
         For Each row As DataRow In Dt.Rows
@@ -63,6 +64,12 @@ Public NotInheritable Class Usc006BkContent
             MessageBox.Show(BelsaVik.MessageLanguage.getMessage(Me.GetType(), "สามารถเลือกได้สูงสุด 4 รายการเท่านั้น"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             ' Unchecks the item just clicked so that no more than four stay checked.
             chk07_10bk.SetItemChecked(chk07_10bk.SelectedIndex, False)
+        End If
+    End Sub
+
+    Private Sub chk07_10bk_KeyUp(sender As Object, e As KeyEventArgs) Handles chk07_10bk.KeyUp
+        If e.KeyCode = Keys.Space Then
+            chk07_10bk_MouseUp(sender, Nothing)
         End If
     End Sub
 

@@ -38,6 +38,7 @@ Public NotInheritable Class Usc006BkIllustration
                 MessageBox.Show(errmsg, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return
             End If
+            Return
         End If
         For Each dr As DataRow In dt.Rows
             ' These two values are offered by the radio buttons, so they are kept out of the list.
@@ -61,6 +62,12 @@ Public NotInheritable Class Usc006BkIllustration
             MessageBox.Show(BelsaVik.MessageLanguage.getMessage(Me.GetType, "สามารถเลือกได้สูงสุด 4 รายการเท่านั้น"),
                             "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             chk01_04bk.SetItemChecked(chk01_04bk.SelectedIndex, False)
+        End If
+    End Sub
+
+    Private Sub chk01_04bk_KeyUp(sender As Object, e As KeyEventArgs) Handles chk01_04bk.KeyUp
+        If e.KeyCode = Keys.Space Then
+            chk01_04bk_MouseUp(sender, Nothing)
         End If
     End Sub
 

@@ -46,6 +46,7 @@ Public NotInheritable Class Usc006CrContent
                 MessageBox.Show(errInfo, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Return
             End If
+            Return
         End If
 
         For Each dr As DataRow In dt.Rows
@@ -68,6 +69,12 @@ Public NotInheritable Class Usc006CrContent
             ' CheckOnClick makes the clicked item the selected one, so this unchecks the item that
             ' went past three.
             Me.chk08_10cr.SetItemChecked(Me.chk08_10cr.SelectedIndex, False)
+        End If
+    End Sub
+
+    Private Sub chk08_10cr_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles chk08_10cr.KeyUp
+        If e.KeyCode = System.Windows.Forms.Keys.Space Then
+            chk08_10cr_MouseUp(sender, Nothing)
         End If
     End Sub
 

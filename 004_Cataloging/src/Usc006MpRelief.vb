@@ -41,6 +41,7 @@ Public NotInheritable Class Usc006MpRelief
                 MessageBox.Show(errMsg, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If
+            Exit Sub
         End If
         For Each dr As DataRow In dtb.Rows
             ' These two codes are left out because the first two radio buttons already stand for
@@ -62,6 +63,12 @@ Public NotInheritable Class Usc006MpRelief
         If (chk01_04mp.CheckedItems.Count > 4) Then
             MessageBox.Show(BelsaVik.MessageLanguage.getMessage(Me.GetType, "สามารถเลือกได้สูงสุด 4 รายการเท่านั้น"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             chk01_04mp.SetItemChecked(chk01_04mp.SelectedIndex, False)
+        End If
+    End Sub
+
+    Private Sub chk01_04mp_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles chk01_04mp.KeyUp
+        If e.KeyCode = System.Windows.Forms.Keys.Space Then
+            chk01_04mp_MouseUp(sender, Nothing)
         End If
     End Sub
 

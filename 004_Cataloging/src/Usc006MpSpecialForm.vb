@@ -48,6 +48,7 @@ Partial Public NotInheritable Class Usc006MpSpecialForm
                 MessageBox.Show(sErr, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If
+            Exit Sub
         End If
 
         For Each row As DataRow In oDt.Rows
@@ -71,6 +72,12 @@ Partial Public NotInheritable Class Usc006MpSpecialForm
             MessageBox.Show(BelsaVik.MessageLanguage.getMessage(Me.GetType, "สามารถเลือกได้สูงสุด 2 รายการเท่านั้น"), _
                             "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             chk16_17mp.SetItemChecked(chk16_17mp.SelectedIndex, False)
+        End If
+    End Sub
+
+    Private Sub chk16_17mp_KeyUp(sender As Object, e As KeyEventArgs) Handles chk16_17mp.KeyUp
+        If e.KeyCode = Keys.Space Then
+            chk16_17mp_MouseUp(sender, Nothing)
         End If
     End Sub
 

@@ -45,6 +45,7 @@ Public NotInheritable Class Usc006MuLiterary
                 MessageBox.Show(err, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If
+            Exit Sub
         End If
         For Each nr As DataRow In dt.Rows
             ' These two values belong to rdb1 and rdb2, not the list.
@@ -68,6 +69,12 @@ Public NotInheritable Class Usc006MuLiterary
             ' CheckOnClick makes the clicked item the selected one, so unchecking it holds the
             ' list to two.
             chk13_14mu.SetItemChecked(chk13_14mu.SelectedIndex, False)
+        End If
+    End Sub
+
+    Private Sub chk13_14mu_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles chk13_14mu.KeyUp
+        If e.KeyCode = System.Windows.Forms.Keys.Space Then
+            chk13_14mu_MouseUp(sender, Nothing)
         End If
     End Sub
 
