@@ -430,4 +430,20 @@ Public Class SerialJobTests
         Assert.Equal("7002", Scalar("select bibid from lib_item where barcode='S0000123'"))
         item.Close()
     End Sub
+
+    ''' <summary>
+    ''' E01: the check-in cards read the row colours set in the colour settings
+    ''' (SerialControl\SrlRowColor.xml) and leave them, not writing the defaults over them.
+    ''' </summary>
+    <Fact>
+    Public Sub TheCheckInCardsKeepTheRowColoursSet()
+        Dim file = IO.Path.Combine(My.Application.Info.DirectoryPath, "SerialControl", "SrlRowColor.xml")
+        Dim colours = String.Concat({"28", "29", "30", "31", "41", "46", "47", "48", "49", "57", "74"}.Select(Function(c) "<Color" & c & ">Red</Color" & c & ">"))
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(file))
+        IO.File.WriteAllText(file, "<System><ParameterInfo>" & colours & "</ParameterInfo></System>")
+        Dim cards As New SerialControl.CheckinPage2("h00000001", "") With {.SetData = New DataRow() {}}
+        Session.Raise(cards, "SrlUcCheckin_Load", cards, EventArgs.Empty)
+        Assert.Contains("<Color28>Red</Color28>", IO.File.ReadAllText(file))
+        IO.File.Delete(file)
+    End Sub
 End Class
