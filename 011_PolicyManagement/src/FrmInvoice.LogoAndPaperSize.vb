@@ -18,10 +18,7 @@ Partial Public Class FrmInvoice
                 pnlPic.Visible = True
                 ' The panel is cleared first so that repeated calls replace the logo button
                 ' instead of stacking another one.
-                For i As Integer = pnlPic.Controls.Count - 1 To 0 Step -1
-                    pnlPic.Controls(i).Dispose()
-                Next
-                pnlPic.Controls.Clear()
+                ClearAndDispose(pnlPic)
 
                 Dim btnPic As New Button
                 btnPic = PrepareLogo(dr, False, IsDisplay)
