@@ -207,16 +207,14 @@ Public Class FrmPOACQBudgetsource
             strSQL = "select bgsourcename from lib_acqbudgetsource where USEFLAG=:useflag"
             strSQL &= " and bgsourcename=:bgsourcename"
 
-            Dim sStatus As String
+            Dim params As New List(Of SQLParam) From {New SQLParam(":useflag", cboStatus.SelectedValue.ToString, OracleDbType.Varchar2, 100), _
+                                                      New SQLParam(":bgsourcename", Trim(txtBGSourceName.Text), OracleDbType.Varchar2, 4000)}
+            ' When editing, the record being edited does not count as a duplicate of itself.
             If mode = 3 Then
                 strSQL &= " and bgsourceid <> :bgsourceid"
-                sStatus = Pdb.GetResult(strSQL, New SQLParam(":useflag", cboStatus.SelectedValue.ToString, OracleDbType.Varchar2, 100), _
-                                        New SQLParam(":bgsourcename", Trim(txtBGSourceName.Text), OracleDbType.Varchar2, 4000), _
-                                        New SQLParam(":bgsourceid", BGsourceID, OracleDbType.Varchar2, 100))
-            Else
-                sStatus = Pdb.GetResult(strSQL, New SQLParam(":useflag", cboStatus.SelectedValue.ToString, OracleDbType.Varchar2, 100), _
-                                        New SQLParam(":bgsourcename", Trim(txtBGSourceName.Text), OracleDbType.Varchar2, 4000))
+                params.Add(New SQLParam(":bgsourceid", BGsourceID, OracleDbType.Varchar2, 100))
             End If
+            Dim sStatus As String = Pdb.GetResult(strSQL, params.ToArray)
 
             ' View mode skips the duplicate check and only closes with OK.
             If mode = 2 Then
