@@ -194,41 +194,9 @@ Public Class AuthFrmManageLinkBib
             MessageBox.Show(getMessage("เขตข้อมูลสำหรับเชื่อมโยงซ้ำ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If
-        ' In edit mode the old row is found by the original link type and BibTag and deleted, then
-        ' the insert below writes the current text. Changing the field therefore replaces the link
-        ' rather than adding a second one.
-        If Flag = "edit" Then
-            If LnkTypeID <> AuthLinkID OrElse txtBibTag.Text <> BibTag Then
-                Select Case ManageType
-                    Case "bib"
-                        strSQL = "select * from LIB_AUTHLINKTYPEBIB"
-                        strSQL &= " where BIBTAG = '" & Replace(txtBibTag.Text, "'", "''") & "'"
-                        strSQL &= " and LNKTYPEID = '" & Replace(LnkTypeID, "'", "''") & "'"
-                    Case "article"
-                        strSQL = "select * from LIB_AUTHLINKTYPEJN"
-                        strSQL &= " where JNTAG = '" & Replace(txtBibTag.Text, "'", "''") & "'"
-                        strSQL &= " and LNKTYPEID = '" & Replace(LnkTypeID, "'", "''") & "'"
-                End Select
-                Dim dtdup As New DbExecute
-                dt = dtdup.GetRows(strSQL)
-                If dt.Rows.Count > 0 Then
-                    MessageBox.Show(getMessage("รายการเชื่อมโยงซ้ำ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                    Exit Sub
-                End If
-            End If
-            Select Case ManageType
-                Case "bib"
-                    strSQL = "delete from LIB_AUTHLINKTYPEBIB"
-                    strSQL &= " where LNKTYPEID = '" & Replace(AuthLinkID, "'", "''") & "'"
-                    strSQL &= " and bibtag = '" & Replace(BibTag, "'", "''") & "' "
-                Case "article"
-                    strSQL = "delete from LIB_AUTHLINKTYPEJN"
-                    strSQL &= " where LNKTYPEID = '" & Replace(AuthLinkID, "'", "''") & "'"
-                    strSQL &= " and jntag = '" & Replace(BibTag, "'", "''") & "' "
-            End Select
-            Dim dels As New DbExecute
-            dels.Execute(strSQL)
-        ElseIf Flag = "insert" Then
+        ' The same link may not be stored twice. In edit mode this is checked only when the link
+        ' type or the field changed, because otherwise the stored row is the one being edited.
+        If Flag = "insert" OrElse (Flag = "edit" AndAlso (LnkTypeID <> AuthLinkID OrElse txtBibTag.Text <> BibTag)) Then
             Select Case ManageType
                 Case "bib"
                     strSQL = "select * from LIB_AUTHLINKTYPEBIB"
@@ -245,6 +213,23 @@ Public Class AuthFrmManageLinkBib
                 MessageBox.Show(getMessage("รายการเชื่อมโยงซ้ำ"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If
+        End If
+        ' In edit mode the old row is found by the original link type and BibTag and deleted, then
+        ' the insert below writes the current text. Changing the field therefore replaces the link
+        ' rather than adding a second one.
+        If Flag = "edit" Then
+            Select Case ManageType
+                Case "bib"
+                    strSQL = "delete from LIB_AUTHLINKTYPEBIB"
+                    strSQL &= " where LNKTYPEID = '" & Replace(AuthLinkID, "'", "''") & "'"
+                    strSQL &= " and bibtag = '" & Replace(BibTag, "'", "''") & "' "
+                Case "article"
+                    strSQL = "delete from LIB_AUTHLINKTYPEJN"
+                    strSQL &= " where LNKTYPEID = '" & Replace(AuthLinkID, "'", "''") & "'"
+                    strSQL &= " and jntag = '" & Replace(BibTag, "'", "''") & "' "
+            End Select
+            Dim dels As New DbExecute
+            dels.Execute(strSQL)
         End If
         Try
             Select Case ManageType
