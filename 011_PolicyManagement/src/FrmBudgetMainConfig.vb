@@ -151,11 +151,6 @@ Public Class FrmBudgetMainConfig
                 save_budget = f.myBudget
                 dgvMainBudget.Rows.Add("", save_budget.UNITNAMETHAI, CDbl(save_budget.AMOUNT).ToString("#,##0.00"), f.UPID)
             End If
-            For Each r As DataGridViewRow In dgvMainBudget.Rows
-                ' Turns "1,234.50" into "1234.50" before it is added to the Double total.
-                total += Replace(r.Cells("ColAmount").Value.ToString, ",", "")
-            Next
-            lblTotal.Text = total.ToString("#,##0.00")
         Else
             Dim f As New FrmAddBudgetMain(txtYear.Text, _budgetid)
             If f.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -163,13 +158,14 @@ Public Class FrmBudgetMainConfig
                 save_budget = f.myBudget
                 dgvMainBudget.Rows.Add("", save_budget.UNITNAMETHAI, CDbl(save_budget.AMOUNT).ToString("#,##0.00"), f.UPID)
             End If
-
-            For Each r As DataGridViewRow In dgvMainBudget.Rows
-                ' Turns "1,234.50" into "1234.50" before it is added to the Double total.
-                total += Replace(r.Cells("ColAmount").Value.ToString, ",", "")
-            Next
-            lblTotal.Text = total.ToString("#,##0.00")
         End If
+
+        ' In both modes the total is summed over every row in the grid.
+        For Each r As DataGridViewRow In dgvMainBudget.Rows
+            ' Turns "1,234.50" into "1234.50" before it is added to the Double total.
+            total += Replace(r.Cells("ColAmount").Value.ToString, ",", "")
+        Next
+        lblTotal.Text = total.ToString("#,##0.00")
 
     End Sub
 
