@@ -56,7 +56,7 @@ Public Class FrmPOCirRDManageLocationCo
                 ' The dialog closes only when the update returns True.
                 If clearMainlib Then
                     cirfunc.UpdateNDDLOCATION("", "mainlibflag", "0", "")
-                    cirfunc.UpdateNDDLOCATION(LOCATIONID, ht("SHIPPINGCOST").ToString, ht("MAINLIBFLAG").ToString, ht("HOMEDELFLAG").ToString, ht("POINTDELFLAG").ToString, ht("FILEDELFLAG").ToString, ht("DUEDATEFLAG").ToString)
+                    cirfunc.UpdateNDDLOCATION(LOCATIONID, ht("MAINLIBFLAG").ToString)
                 End If
                 If delPointLinks Then
                     cirfunc.DelNDDPOINTLINKbyLocation(LOCATIONID)
