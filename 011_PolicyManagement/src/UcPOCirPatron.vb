@@ -268,13 +268,13 @@ Public Class UcPOCirPatron
             End If
 
             'ค้นหาจำนวนเรคอร์ดทั้งหมด
-            Dim dtCount As DataTable = DbExecute.GetRows(strSQL, countParam.ToArray)
+            Dim strCount As String = DbExecute.GetResult(strSQL, countParam.ToArray)
             'ตรวจสอบการค้นหา
             If DbExecute.GetError <> "" Then
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", {"01", FormID, 1, "1"}) & vbCrLf & DbExecute.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return Nothing
             End If
-            totalRecord = CInt(dtCount.Rows(0)(0))
+            totalRecord = CInt(strCount)
 
             ' The rule columns come back under their upper-case Oracle names, for example
             ' FINESTATUS and MAXBIBHOLD, and the loop below reads them by those names.
