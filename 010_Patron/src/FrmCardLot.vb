@@ -263,15 +263,13 @@ Public Class FrmCardLot
         ' For example, 23 rows at 10 per page gives Ceiling(2.3) = 3 pages. With no rows the count
         ' is 0, and the method returns before the page labels are touched.
         pageCount = CInt(Math.Ceiling(rowCount / pageRow))
+        ClearCardPanel()
         If IsNothing(patronList) Then
-            FlowLayoutPanel1.Controls.Clear()
             Exit Sub
         End If
         If patronList.Count = 0 Then
-            FlowLayoutPanel1.Controls.Clear()
             Exit Sub
         End If
-        ClearCardPanel()
         ' This is the last list index shown on this page. With 10 per page and 23 rows, page index
         ' 2 gives 10*3-1 = 29, which is not below 23, so it is cut to 22 and the loop covers
         ' indexes 20 to 22.
