@@ -813,8 +813,6 @@ Public Class FrmPTImport
                             sw.WriteLine(builder.ToString)
                         Next
 
-                    Catch ex As Exception
-                        Throw
                     Finally
                         If sw IsNot Nothing Then sw.Close()
                     End Try
