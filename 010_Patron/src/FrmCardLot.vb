@@ -870,7 +870,6 @@ Public Class FrmCardLot
             webStream = webResponse.GetResponseStream
             Dim pImage As Image = Image.FromStream(webStream)
             pImage.Dispose()
-            webResponse.Close()
         Catch ex As Exception
             Dim msg As String = String.Format("{0}.{1}.{2}.{3}", "08", Formid, stepNo, "1") & vbNewLine & ex.Message
             Me.Invoke(New MethodInvoker(Sub() MessageBox.Show(msg, "", MessageBoxButtons.OK, MessageBoxIcon.Error)))
