@@ -758,7 +758,6 @@ Public Class FrmCardLot
             Next
         Catch ex As Exception
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "08", Formid, stepNo, "1") & vbNewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Me.Cursor = Cursors.Default
         End Try
         Me.Cursor = Cursors.Default
         lbltotal.Text = "Total " & dgvPatron.Rows.Count.ToString("#,##0") & " record(s)"
