@@ -103,12 +103,11 @@ Public NotInheritable Class FrmDash
         ' count
         taskCount += nResult
 
-        str = "select count(checkinid) from (select a.checkinid "
+        str = "select count(checkinid) "
         str = str & "from lib_srlcheckin a, lib_srlmarcholding b, lib_srlstatus d, lib_bibinfo e "
         str = str & "where(b.holdingid = a.holdingid and a.checkstatus = 29 and a.idxfinishstatus = d.srlstsid) "
         str = str & "and b.bibid = e.bibid and a.idxfinishstatus not in (45,56) "
         str = str & "and substr(b.leader,6,1)<>'d' and a.receivedate is not null and a.issuetype <> 58 "
-        str = str & "order by a.receivedate, e.title, a.checkinid)"
 
         nResult = db.ExecuteScalar(str)
         cErr = db.GetError
