@@ -656,15 +656,6 @@ Public NotInheritable Class FrmMainBindlistNew
   End Sub
 
   Private Sub cmbbvd_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cmbbvd.SelectionChangeCommitted
-    If DtgSentLst.Rows.Count > 0 Then
-
-      pageMax1 = CInt(Math.Ceiling(totalRecord1 / CInt(tscPage1.Text)))
-      If pageMax1 = 0 Then pageMax1 = 1
-      If pageMax1 < pageNo1 Then
-        pageNo1 = pageMax1
-      End If
-
-    End If
     LoadSentBind(pageNo1)
     If pageNo1 > pageMax1 Then LoadSentBind(pageMax1)
   End Sub
