@@ -31,7 +31,7 @@ Partial Public NotInheritable Class FrmMainJindxSearch
             Dim id1numcode As String
             ' Only IDs starting with a lowercase "j" go on. Any other first character ends the
             ' handler, and the form closes with no prompt and no lock release.
-            id1numcode = bibidcheckin.Substring(0, 1)
+            id1numcode = bibidcheckin.Substring(0, Math.Min(1, bibidcheckin.Length))
             Select Case id1numcode
                 Case "j" 'เเบบจัดทำดรรชนี
                     ' Single quotes are doubled because the ID is concatenated into the SQL text.
@@ -139,7 +139,7 @@ Partial Public NotInheritable Class FrmMainJindxSearch
                 ' not cancel. Otherwise the user is asked whether to save first.
                 If (Idxeditor.GetSave = True) And Mode <> BelsaVik.OpenBibMode.cancel Then
                     ' The Yes answer writes 45, so an issue already at 45 is not asked again. In
-                    ' that case nothing else is done and the form closes.
+                    ' that case only the lock is released and the form closes.
                     If idxfinishstatus <> 45 Then
                         Select Case MessageBox.Show("คุณจัดทำดรรชนีบทความในฉบับนี้เสร็จสมบูรณ์แล้วหรือไม่", "", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                             Case Windows.Forms.DialogResult.Yes
@@ -218,6 +218,26 @@ Partial Public NotInheritable Class FrmMainJindxSearch
                                 ' untouched.
                                 e.Cancel = True
                         End Select
+                    Else
+                        If db.OpenConn() Then
+                            Try
+                                strSQL = "delete from lib_bibhandle where(bibid=:bibid)"
+                                strSQL += " and (ipaddress = :ipaddress)"
+                                strSQL += " and (officerid = :officerid)"
+                                Comm = New OracleCommand(strSQL, db.Conn)
+                                Comm.Parameters.Add(New OracleParameter("bibid", bibId))
+                                Comm.Parameters.Add(New OracleParameter("ipaddress", BelsaVik.getIP.IP))
+                                Comm.Parameters.Add(New OracleParameter("officerid", BelsaVik.Member.Users.UserID))
+                                Comm.ExecuteNonQuery()
+
+                            Catch ex As Exception
+                                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "05", formID, 10, "1") & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                                Exit Sub
+                            Finally
+                                db.CloseConn()
+                                loadMainIndex(pageNo1)
+                            End Try
+                        End If
                     End If
 
                 Else ' เเบบไม่ตรงสถานะ
@@ -244,7 +264,7 @@ Partial Public NotInheritable Class FrmMainJindxSearch
                                     Exit Sub
                                 Finally
                                     db.CloseConn()
-                                    Me.Close()
+                                    loadMainIndex(pageNo1)
                                 End Try
                             End If
 
