@@ -33,6 +33,7 @@ Partial Public NotInheritable Class FrmMainJindxSearch
         If DS.Tables.IndexOf("Index") <> -1 Then DS.Tables.Remove("Index")
         If DS.Tables.IndexOf("Index2") <> -1 Then DS.Tables.Remove("Index2")
 
+        If e.RowIndex < 0 Then Exit Sub
         row = tgvSearch.Rows(e.RowIndex)
 
         ' Every row needs a non-empty id cell, because its first character picks the action. Index
@@ -53,6 +54,8 @@ Partial Public NotInheritable Class FrmMainJindxSearch
                     ' row is used.
                     dr.Read()
                     _Chk = dr("checkinid").ToString
+                    dr.Close()
+                    dbExe.CloseConn()
                     SetTpJDetial(tgvSearch.CurrentRow.Cells("ColallId").Value, _Chk, OpenBibMode.Edit)
 
                 Else
@@ -124,6 +127,7 @@ Partial Public NotInheritable Class FrmMainJindxSearch
                                 While dr1.Read
                                     sCount = dr1("cnt").ToString
                                 End While
+                                dr1.Close()
                                 ' Levels used in the grid: 1 holding, 2 check-in or bind parent, 3
                                 ' hidden bind member, 4 index entry.
                                 tgvSearch.Rows.Insert(tmpRow, "", "- สถานที่จัดเก็บ : " & sLocationName & " (" & sHoldingID & ")", sCount, "", "", "", sHoldingID, "", icon, icon, False, 1)
@@ -313,6 +317,7 @@ Partial Public NotInheritable Class FrmMainJindxSearch
                                     While dr5.Read
                                         _title = dr5("title").ToString
                                     End While
+                                    dr5.Close()
                                     tgvSearch.Rows.Insert(tmpRow, "", "  ----" & _title, "", "", "", "", _jmarcid, "", My.Resources.GridEdit16, My.Resources.GridDelete16, True, 4) 'idxfinishstatus
                                     tmpRow += 1
                                 End While
@@ -370,7 +375,7 @@ Partial Public NotInheritable Class FrmMainJindxSearch
                     ' lib_srljmarcindex row even when nothing is done.
                     dr.Read()
                     _Chk = dr("checkinid").ToString
-                    If Not IsHandled(strId) Then
+                    If Not IsHandled(strId) AndAlso e.ColumnIndex >= 0 Then
                         ' Only clicks in the edit or delete column act, and only on index rows.
                         Select Case tgvSearch.Columns(e.ColumnIndex).Name
                             Case tgvSearch.Columns("ColEdit").Name
