@@ -85,7 +85,7 @@ Public NotInheritable Class FrmMenu
     Private Sub treMenu_NodeMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeNodeMouseClickEventArgs) Handles treMenu.NodeMouseClick
         Dim f As Form
         ' Nodes with children only group entries, so clicking one opens nothing.
-        If e.Node.Nodes.Count > 0 Then Exit Sub
+        If e.Node Is Nothing OrElse e.Node.Nodes.Count > 0 Then Exit Sub
         Dim nodeName As String = e.Node.Name
         Select Case nodeName
             Case "ChnodeNormalCk"
