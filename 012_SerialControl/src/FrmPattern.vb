@@ -60,6 +60,7 @@ Public Class FrmPattern
         If dtt Is Nothing Then
             Dim strError As String = dbExec.GetError
             If strError = "" Then     ' No Recode
+                Return
             Else       ' Error
                 Dim msgStr As String
                 msgStr = String.Format("{0}.{1}.{2}.{3}", "05", formID, 1, "1")
@@ -70,6 +71,7 @@ Public Class FrmPattern
 
         dgvHeader.Rows.Clear()
 
+        If dtt.Rows.Count = 0 Then Return
         Dim headerRow As DataRow = dtt.Rows(0)
 
         ' The culture check ignores case, and any value other than "en" gets the Thai label.
@@ -90,18 +92,22 @@ Public Class FrmPattern
         strSQL &= ":indicator2, :subfield, :linenumber)"
         Dim dbExec As New Database.DbExecute
         dbExec.OpenConn()
-        comm = New OracleCommand(strSQL, dbExec.Conn)
-        ' Parameters are matched by name, not by their order in the SQL.
-        comm.BindByName = True
-        comm.Parameters.Add("holdingid", Hold)
-        comm.Parameters.Add("indicator1", Indicator1)
-        comm.Parameters.Add("indicator2", Indicator2)
-        ' The subfield text is in display form here and is converted to MARC form before it is
-        ' stored.
-        comm.Parameters.Add("subfield", FC.Disp2Marc("853", Subfield))
-        comm.Parameters.Add("linenumber", FC.genNewLine(Hold))
-        comm.ExecuteNonQuery()
-        dbExec.CloseConn()
+        Try
+            comm = New OracleCommand(strSQL, dbExec.Conn)
+            ' Parameters are matched by name, not by their order in the SQL.
+            comm.BindByName = True
+            comm.Parameters.Add("holdingid", Hold)
+            comm.Parameters.Add("indicator1", Indicator1)
+            comm.Parameters.Add("indicator2", Indicator2)
+            ' The subfield text is in display form here and is converted to MARC form before it is
+            ' stored.
+            comm.Parameters.Add("subfield", FC.Disp2Marc("853", Subfield))
+            comm.Parameters.Add("linenumber", FC.genNewLine(Hold))
+            comm.ExecuteNonQuery()
+        Finally
+            If comm IsNot Nothing Then comm.Dispose()
+            dbExec.CloseConn()
+        End Try
     End Sub
 
     Private Sub DelTag(ByVal line As Integer)
@@ -111,10 +117,14 @@ Public Class FrmPattern
         strSQL &= "where holdingid=:holdingid and linenumber=" & line
         Dim dbExec As New Database.DbExecute
         dbExec.OpenConn()
-        comm = New OracleCommand(strSQL, dbExec.Conn)
-        comm.Parameters.Add("holdingid", Hold)
-        comm.ExecuteNonQuery()
-        dbExec.CloseConn()
+        Try
+            comm = New OracleCommand(strSQL, dbExec.Conn)
+            comm.Parameters.Add("holdingid", Hold)
+            comm.ExecuteNonQuery()
+        Finally
+            If comm IsNot Nothing Then comm.Dispose()
+            dbExec.CloseConn()
+        End Try
     End Sub
 
     Private Sub loadData()
@@ -321,6 +331,9 @@ Public Class FrmPattern
             ' A right-click on the column header (row -1) is ignored.
             If Not e.RowIndex = -1 Then
                 dtgPattern.CurrentCell = dtgPattern.Rows(e.RowIndex).Cells(e.ColumnIndex)
+                For Each gridRow As DataGridViewRow In dtgPattern.Rows
+                    gridRow.Cells(0).Value = False
+                Next
                 ' The clicked row is made current and ticked so the context menu acts on that row.
                 dtgPattern.CurrentRow.Cells(0).Value = True
             End If
