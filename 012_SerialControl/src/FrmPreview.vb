@@ -141,7 +141,7 @@ Public Class FrmPreview
         Dim StrError As String = ""
         Dim Db As New DbExecute
         Dim Comm As OracleCommand
-        Dim Dr As OracleDataReader
+        Dim Dr As OracleDataReader = Nothing
         Dim prms As New List(Of OracleParameter)
 
 
@@ -445,7 +445,10 @@ Public Class FrmPreview
 
             Catch ex As Exception
                 StrError = ex.Message
-                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "05", formID, lnPage, "1") & Chr(13) & Chr(10) & StrError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Throw
+            Finally
+                If Dr IsNot Nothing AndAlso Not Dr.IsClosed Then Dr.Close()
+                Db.CloseConn()
             End Try
 
         End If
