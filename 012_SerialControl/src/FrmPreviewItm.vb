@@ -174,7 +174,7 @@ Public Class FrmPreviewItm
     End Sub
 
     Private Sub CmbCh3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbCh3.SelectedIndexChanged
-        If TxtCh1.Text.Length = 4 Then
+        If TxtCh1.Text.Length = 4 AndAlso CmbCh2.SelectedItem IsNot Nothing Then
             CmbCh4.Items.Clear()
 
             Fc.SetChroValue(LblCh4.Text, LblCh3.Text, CmbCh3.SelectedItem.ToString, CmbCh4, _
