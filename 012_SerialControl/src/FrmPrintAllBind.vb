@@ -107,7 +107,7 @@ Public Class FrmPrintAllBind
         Dim svol As String
         Dim snot As String
 
-        strSQL = "select b.ENUMLEV1,b.ENUMLEV2,b.ENUMLEV3,b.chrolev3,b.chrolev2,b.chrolev1,c.BINDERYDATE,c.note, "
+        strSQL = "select b.ENUMLEV1,b.ENUMLEV2,b.ENUMLEV3,b.ENUMLEV4,b.ENUMLEV5,b.ENUMLEV6,b.chrolev4,b.chrolev3,b.chrolev2,b.chrolev1,c.BINDERYDATE,c.note, "
         strSQL &= "b.checkinid,b.holdingid,b.tagline,b.bindid "
 
         strSQL &= "from  LIB_BIBINFO a,lib_srlcheckin b,lib_srlbinding c,Lib_srlmarcholding d "
@@ -218,10 +218,11 @@ Public Class FrmPrintAllBind
             sdate1 = "-"
         Else
             ' Expects at least eight characters laid out as yyyyMMdd, rebuilt as dd/MM/yyyy and
-            ' parsed by CDate under the current culture. For example, "20170315" becomes
+            ' parsed in that fixed layout with the current culture's calendar, in which it was
+            ' stored. For example, "20170315" becomes
             ' "15/03/2017" and then "15 March 2017".
             sdate1 = sdate1.Substring(6, 2) & "/" & sdate1.Substring(4, 2) & "/" & CInt(sdate1.Substring(0, 4))
-            sdate1 = Format(CDate(sdate1), "d MMMM yyyy")
+            sdate1 = Format(DateTime.ParseExact(sdate1, "dd\/MM\/yyyy", System.Globalization.CultureInfo.CurrentCulture), "d MMMM yyyy")
         End If
 
         Return sdate1
