@@ -122,7 +122,7 @@ Public Class FrmPrintAllCheckin
         dt.Columns.Add(New DataColumn("Revdate", GetType(String)))
 
         ' Issues are sorted by the first enumeration level, and checkin order breaks ties.
-        strSQL = "select distinct enumlev1, enumlev2, enumlev3, chrolev1, chrolev2, chrolev3, receivedate, checkinid,tagline from lib_srlcheckin "
+        strSQL = "select distinct enumlev1, enumlev2, enumlev3, enumlev4, enumlev5, enumlev6, chrolev1, chrolev2, chrolev3, chrolev4, receivedate, checkinid,tagline from lib_srlcheckin "
         strSQL &= "where holdingid=:holdid and receivedate is not null "
         strSQL &= "and checkstatus in (29,46,48) and issuetype <> 50 " _
         & " order by enumlev1,checkinid"
@@ -160,6 +160,7 @@ Public Class FrmPrintAllCheckin
                 Dr.Read()
                 strTagline1 = Dr("subfield").ToString()
                 Dr.Close()
+                DbExec.CloseConn()
 
                 '***** กำหนดค่าของภาษา ****
                 Dim mRow As DataRow
@@ -242,10 +243,10 @@ Public Class FrmPrintAllCheckin
         If sdate1 Is Nothing Then
             Return "-"
         Else
-            ' Expects an 8-digit yyyyMMdd value, rebuilt as dd/MM/yyyy; CDate reads it with the
-            ' current culture, so the day must come first in that culture's date order.
+            ' Expects an 8-digit yyyyMMdd value, rebuilt as dd/MM/yyyy; it is read with that fixed
+            ' day-month-year order using the current culture's calendar.
             sdate1 = sdate1.Substring(6, 2) & "/" & sdate1.Substring(4, 2) & "/" & CInt(sdate1.Substring(0, 4))
-            sdate1 = Format(CDate(sdate1), "d MMMM yyyy")
+            sdate1 = Format(DateTime.ParseExact(sdate1, "dd\/MM\/yyyy", Globalization.CultureInfo.CurrentCulture), "d MMMM yyyy")
             Return sdate1
         End If
     End Function
