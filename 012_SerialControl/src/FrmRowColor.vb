@@ -40,6 +40,7 @@ Public Class FrmRowColor
         ' other nodes in a hand-edited file shift the position, and ReadElementString then throws.
         ' Nothing here catches that, so the constructor fails.
         Dim reader As New System.Xml.XmlTextReader(Path & "\SerialControl\SrlRowColor.xml")
+        Try
         ' Clearing the resolver keeps the reader from fetching external DTDs or entities named in
         ' the file.
         reader.XmlResolver = Nothing
@@ -60,7 +61,9 @@ Public Class FrmRowColor
         Color49 = ColorTranslator.FromHtml(reader.ReadElementString("Color49"))
         Color57 = ColorTranslator.FromHtml(reader.ReadElementString("Color57"))
         Color74 = ColorTranslator.FromHtml(reader.ReadElementString("Color74"))
-        reader.Close()
+        Finally
+            reader.Close()
+        End Try
 
         ' Each D button keeps the colour loaded from the file. ChangeColor is only called for the
         ' plain buttons, so the D copy stays as it was loaded.
