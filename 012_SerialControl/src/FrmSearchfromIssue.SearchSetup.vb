@@ -89,7 +89,7 @@ Partial Public NotInheritable Class FrmSearchfromIssue
     type.Rows.Add(getMessage("s - หัวเรื่อง"), SearchFrom.subject2) '112
 
     type.Rows.Add(getMessage("สืบค้นรหัส"), Nothing)
-    type.Rows.Add("b- Bib ID", SearchFrom.Bibid) '13
+    type.Rows.Add("b - Bib ID", SearchFrom.Bibid) '13
     type.Rows.Add("i - ISSN", SearchFrom.ISSN2) '10
     type.Rows.Add("ID - Jmarc ID", SearchFrom.Jmarcid) '17
 
@@ -124,7 +124,7 @@ Partial Public NotInheritable Class FrmSearchfromIssue
       ' Variant search types are mapped back to one entry of the type list, so a restored search
       ' selects the entry it came from.
       Case SearchFrom.TitleKeyword_Correct, SearchFrom.TitleKeyword_Wrong
-        cmbType.SelectedValue = SearchFrom.TitleKeyword_Correct
+        cmbType.SelectedValue = SearchFrom.TitleKeyword
       Case SearchFrom.Bibid, SearchFrom.Bibid_Related
         cmbType.SelectedValue = SearchFrom.Bibid
       Case SearchFrom.Jmarcid, SearchFrom.JmarcId_CurrentUse
