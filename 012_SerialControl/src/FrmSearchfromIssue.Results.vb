@@ -134,9 +134,12 @@ Partial Public NotInheritable Class FrmSearchfromIssue
                                         End If
                                         tgvSearch.Rows(i).Cells("Colcnt").Value = bibid_lv
                                     End While
+                                    dr2.Close()
                                     tgvSearch.Rows(i).Cells("Colep").Value = False
                                     tgvSearch.Rows(i).Cells("Collv").Value = "0"
                                 End While
+                                dr.Close()
+                                db1000.CloseConn()
                             Else
                                 ' The table name uses the full search type name, suffix included,
                                 ' so subject_browse reads lib_psubject_browse. Renaming a
