@@ -73,6 +73,8 @@ Partial Public NotInheritable Class FrmSearchfromIssue
                 SelText = SelText & strDataIns & vbNewLine
             End If
         Loop
+        dr.Close()
+        Db.CloseConn()
 
         Try
             Clipboard.SetText(SelText)
@@ -120,6 +122,8 @@ Partial Public NotInheritable Class FrmSearchfromIssue
             DS.Tables.Remove("Index2")
         End If
 
+        If e.RowIndex = -1 Then Exit Sub
+
         Dim dr As DataGridViewRow
         dr = tgvSearch.Rows(e.RowIndex)
 
@@ -136,7 +140,7 @@ Partial Public NotInheritable Class FrmSearchfromIssue
                         ' Levels are compared as strings. This only orders correctly while every
                         ' Collv value is a single digit, as the 0–4 levels used in this grid are.
                         If dr.Cells("Collv").Value.ToString < Me.tgvSearch.Rows(i).Cells("Collv").Value.ToString Then
-                            If dr.Cells("Collv").Value.ToString = "0" Then
+                            If dr.Cells("Collv").Value.ToString = "0" OrElse dr.Cells("Collv").Value.ToString = "1" Then
                                 Me.tgvSearch.Rows.RemoveAt(i)
                                 ' RemoveAt shifts the next row into index i, so stepping back
                                 ' makes the loop look at that same index again.
@@ -191,6 +195,7 @@ Partial Public NotInheritable Class FrmSearchfromIssue
                                 Do While dr1.Read
                                     collcnt = dr1("cnt").ToString
                                 Loop
+                                dr1.Close()
 
                                 ' The last value is the Collv level. Holdings are 1, issues 2,
                                 ' hidden bound issues 3 and articles 4. The collapse code relies
