@@ -124,9 +124,10 @@ Partial Public NotInheritable Class FrmSearchfromIssue
         val = dr("value").ToString
         dr = Nothing
 
-        Dim Fontgroup As New Font(Me.Font.FontFamily, Me.Font.Size, FontStyle.Bold Or FontStyle.Italic)
-        Using brushfont As SolidBrush = New SolidBrush(e.ForeColor)
-            e.Graphics.DrawString(txt, If(val = "", Fontgroup, Me.Font), brushfont, e.Bounds.X, e.Bounds.Y)
+        Using Fontgroup As New Font(Me.Font.FontFamily, Me.Font.Size, FontStyle.Bold Or FontStyle.Italic)
+            Using brushfont As SolidBrush = New SolidBrush(e.ForeColor)
+                e.Graphics.DrawString(txt, If(val = "", Fontgroup, Me.Font), brushfont, e.Bounds.X, e.Bounds.Y)
+            End Using
         End Using
     End Sub
     Private Sub cmbType_KeyDown(sender As Object, e As KeyEventArgs) Handles cmbType.KeyDown
@@ -360,7 +361,7 @@ Partial Public NotInheritable Class FrmSearchfromIssue
         End If
     End Sub
     Private Sub tgvSearch_CellPainting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellPaintingEventArgs) Handles tgvSearch.CellPainting
-        If e.RowIndex = -1 OrElse e.ColumnIndex <> 1 Then Exit Sub
+        If e.RowIndex = -1 OrElse e.ColumnIndex <> 1 OrElse Not isBasicSearch Then Exit Sub
         Try
             Select Case searchBasic.searchPart.searchType
                 Case 1, 10, 12, 13, 14, 15, 104, 105, 106
