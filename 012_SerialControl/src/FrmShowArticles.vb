@@ -101,6 +101,7 @@ Public Class FrmShowArticles
         Dim SubField As String = ""
         strSQL = "select subfield from LIB_SRLTAGLIST where linenumber=:linenumber"
         strSQL &= " and holdingid =:holdingid"
+        Try
         db.OpenConn()
         Comm = New OracleCommand(strSQL, db.Conn)
         Comm.BindByName = True
@@ -158,7 +159,10 @@ Public Class FrmShowArticles
         DR.Close()
         FullIdx = FC.subSymbol(FullIdx)
         LbLIssue.Text = FullIdx
-        db.CloseConn()
+        Finally
+            If DR IsNot Nothing Then DR.Close()
+            db.CloseConn()
+        End Try
     End Sub
     Private Sub LoadAllidx()
         ' The grid is cleared before the query, so a failed load leaves it empty.
@@ -312,6 +316,7 @@ Public Class FrmShowArticles
                             db.CloseConn()
                             upstatus = "change"
                         End If
+                        MessageBox.Show(getMessage("ลบรายการบทความเรียบร้อยแล้ว"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Catch ex As Exception
                         MessageBox.Show(String.Concat(String.Format("{0}.{1}.{2}.{3}", "05", formID, 3, "3"), vbNewLine, ex.Message), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Exit Sub
@@ -319,7 +324,6 @@ Public Class FrmShowArticles
                         db.CloseConn()
                         LoadAllidx()
 
-                        MessageBox.Show(getMessage("ลบรายการบทความเรียบร้อยแล้ว"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         If T2.Controls.Contains(WsEditor) Then
                             T2.Controls.Remove(WsEditor)
                         End If
