@@ -509,7 +509,7 @@ Partial Class FrmSrlItem
         'TableLayoutPanel2
         '
         resources.ApplyResources(Me.TableLayoutPanel2, "TableLayoutPanel2")
-        Me.TableLayoutPanel2.Controls.Add(Me.txtLastDue, 0, 1)
+        Me.TableLayoutPanel2.Controls.Add(Me.txtLastDue, 1, 1)
         Me.TableLayoutPanel2.Controls.Add(Me.Label6, 0, 0)
         Me.TableLayoutPanel2.Controls.Add(Me.Label7, 2, 0)
         Me.TableLayoutPanel2.Controls.Add(Me.txtTotalBorrow, 5, 1)
