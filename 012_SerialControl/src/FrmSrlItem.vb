@@ -270,7 +270,7 @@ Public Class FrmSrlItem
                 Select Case IssueType
                     ' Issue type 50 uses the "...bind" settings, and every other type uses the
                     ' plain defaults.
-                    Case 50
+                    Case "50"
                         cmbItemClass.SelectedValue = GetSetting("belsavik3_0", "serial", "defaultitemclassbind", "")
                         cmbLocation.SelectedValue = GetSetting("belsavik3_0", "serial", "defaultlocationbind", "")
                         cmbCurLocate.SelectedValue = GetSetting("belsavik3_0", "serial", "defaultcurrentlocationbind", "")
@@ -328,7 +328,7 @@ Public Class FrmSrlItem
                  "where a.itemid='" & sqlText(_itemid) & "' " & _
                  "group by a.itemid, a.returndate, a.renew, a.duedate, a.checkoutdate, a.cirid, b.countcheckout " & _
                  ", d.fnamethai, d.fnameeng, d.lnamethai, d.lnameeng, e.prefixabbnameeng, e.prefixabbnamethai " & _
-                 "having a.cirid=max(cirid)"
+                 "having a.cirid=(select max(cirid) from lib_circulation where itemid=a.itemid)"
         ' The having clause keeps only the row whose cirid equals the highest cirid, which is the
         ' item's latest loan.
         Dim dr2 As DataTable = db.GetRows(strSQL)
@@ -795,11 +795,13 @@ Public Class FrmSrlItem
                         End Select
                 End Select
 
-                ' These three always end up with the plain defaults, replacing any "...bind"
-                ' values set in the branch above. Only class and status keep the bind values.
-                cmbLocation.SelectedValue = GetSetting("belsavik3_0", "serial", "defaultlocation", "")
-                cmbCurLocate.SelectedValue = GetSetting("belsavik3_0", "serial", "defaultcurrentlocation", "")
-                cmbCollection.SelectedValue = GetSetting("belsavik3_0", "serial", "defaultcollection", "")
+                ' Without a check-in id, these three take the plain defaults. With one, the
+                ' branch above has already set them.
+                If _chkid = "" Then
+                    cmbLocation.SelectedValue = GetSetting("belsavik3_0", "serial", "defaultlocation", "")
+                    cmbCurLocate.SelectedValue = GetSetting("belsavik3_0", "serial", "defaultcurrentlocation", "")
+                    cmbCollection.SelectedValue = GetSetting("belsavik3_0", "serial", "defaultcollection", "")
+                End If
 
         End Select
 
