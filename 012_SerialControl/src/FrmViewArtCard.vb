@@ -611,7 +611,7 @@ Public Class FrmViewArtCard
         Dim PrintFont As New Drawing.Font(tscFont.Text, CSng(tscSize.Text), style, GraphicsUnit.Point)
 
         ' Make a bitmap and calculate justification points.
-        Using bm_gr As Drawing.Graphics = Drawing.Graphics.FromImage(New Bitmap(1, 1))
+        Using bm As New Bitmap(1, 1), bm_gr As Drawing.Graphics = Drawing.Graphics.FromImage(bm)
             ' Halving the width of "bb" gives the width of one "b" while spreading the measuring
             ' padding. "Space plus b" minus that gives the width of one space.
             chW = bm_gr.MeasureString("b" & "b", PrintFont).Width / 2.0!
@@ -621,6 +621,7 @@ Public Class FrmViewArtCard
             ' the first BeginPrint, so the gen routines must run after this line.
             _spacewidth = chW / chWlf
         End Using
+        PrintFont.Dispose()
 
 
         ' Build the paragraphs of the selected card.
@@ -638,7 +639,7 @@ Public Class FrmViewArtCard
             Case Else
         End Select
 
-        ' The count starts at 1 and grows by one for each "newpage" marker or overflow. EndPrint
+        ' The count starts at 1 and grows by one for each "newpage" marker with cards after it, or each overflow. EndPrint
         ' uses it as the number of preview rows.
         m_PagesPrinted = 1
         ' Copy the ParagraphInfo objects we will print.
@@ -729,7 +730,7 @@ Public Class FrmViewArtCard
             m_ParagraphsToPrint.Remove(1)
             ' The marker is consumed here; the remaining cards follow on later pages.
             If pinfo.partName = "newpage" Then
-                m_PagesPrinted += 1 'New page hide after that
+                If m_ParagraphsToPrint.Count > 0 Then m_PagesPrinted += 1 'New page hide after that
                 Exit While
             End If
 
@@ -787,6 +788,7 @@ Public Class FrmViewArtCard
                 m_PagesPrinted += 1
                 ' This font serves only the footer label. The loop exits right after, and the next
                 ' page builds the chosen font again.
+                PrintFont.Dispose()
                 PrintFont = New Font("Tahoma", 8, FontStyle.Regular, GraphicsUnit.Point)
                 text_size = e.Graphics.MeasureString("Next page >>", PrintFont)
                 ' Width and Height stand in for Right and Bottom here, which holds only while the
@@ -796,6 +798,7 @@ Public Class FrmViewArtCard
             End If
         End While
 
+        PrintFont.Dispose()
         ' See whether there are more pages.
         e.HasMorePages = (m_ParagraphsToPrint.Count > 0)
 
