@@ -183,6 +183,11 @@ Public Class ItemList
             Else
                 strSQL = "delete from lib_item where itemid='" & SqlText(row("itemid").ToString) & "'"
                 DB.Execute(strSQL)
+                Dim delErr As String = DB.GetError
+                If delErr <> "" Then
+                    MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "05", formID, 5, 3) & vbNewLine & delErr, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    Continue For
+                End If
                 'update ให้ itemid เป็นค่าว่างด้วยถ้าเจอ itemidที่ถูกลบแล้ว
                 strSQL = "update lib_srlcheckinitem set  itemid = null where itemid='" & SqlText(row("itemid").ToString) & "'"
                 DB.Execute(strSQL)
@@ -211,10 +216,10 @@ Public Class ItemList
 
     Private Sub cmbLocation_SelectionChangeCommit(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbLocation.SelectionChangeCommitted
         loadItem(pageNo1)
-        If dgvItem.Rows.Count > 0 Then
+        If pageNo1 > 1 Then
             pageMax = CInt(Math.Ceiling(totalRecord / CInt(tscPage1.Text)))
             If pageMax = 0 Then pageMax = 1
-            If pageMax < pageNo1 Then pageNo1 = pageMax
+            If pageMax < pageNo1 Then loadItem(pageMax)
         End If
     End Sub
 
