@@ -121,6 +121,7 @@ Public Class MARCConverter
             address = New StringBuilder
             datas = New StringBuilder
             ipos = 0
+            icurp = 0
 
             '設定 Directory 與 Data 的資料
             For Each mcontrolfield As controlFieldType In MarcBins.controlfield
@@ -412,9 +413,9 @@ Public Class MARCConverter
                         End If
                     Case "008"
                         Dim pos() As String = k.Subfield(0).Split("-"c)
-                        ' The value is cut to the range width, so "35-37" keeps 3 characters. A
-                        ' shorter value makes Substring throw.
-                        value = value.Substring(0, CInt(pos(pos.Length - 1)) - CInt(pos(0)) + 1)
+                        ' The value is cut or padded with spaces to the range width, so "35-37"
+                        ' keeps 3 characters.
+                        value = value.PadRight(CInt(pos(pos.Length - 1)) - CInt(pos(0)) + 1).Substring(0, CInt(pos(pos.Length - 1)) - CInt(pos(0)) + 1)
                         Dim OLDMARC As String = mlMarc(k.TagID)(0)
                         mlMarc(k.TagID)(0) = OLDMARC.Substring(0, CInt(pos(0))) + value + OLDMARC.Substring(CInt(pos(pos.Length - 1)) + 1)
                     Case Else
@@ -468,16 +469,16 @@ Public Class MARCConverter
                     If e.EleName = "type" Then
                         Dim typelst As New List(Of String)
                         Dim ctlType As String = marcdict.First(Function(kv) kv.Key = "leader").Value(0)
-                        ' Mid is 1-based, so Mid(ctlType, 8) starts at leader position 7 and
-                        ' Mid(ctlType, 7) at position 6. The tests run in order, so "collection"
+                        ' Mid is 1-based, so Mid(ctlType, 8, 1) reads leader position 7 and
+                        ' Mid(ctlType, 7, 1) position 6. The tests run in order, so "collection"
                         ' wins over the others.
-                        If Regex.IsMatch(Mid(ctlType, 8), "[c]", RegexOptions.IgnoreCase) Then
+                        If Regex.IsMatch(Mid(ctlType, 8, 1), "[c]", RegexOptions.IgnoreCase) Then
                             typelst.Add("collection")
-                        ElseIf Regex.IsMatch(Mid(ctlType, 7), "[acdt]", RegexOptions.IgnoreCase) Then
+                        ElseIf Regex.IsMatch(Mid(ctlType, 7, 1), "[acdt]", RegexOptions.IgnoreCase) Then
                             typelst.Add("text")
-                        ElseIf Regex.IsMatch(Mid(ctlType, 7), "[efgk]", RegexOptions.IgnoreCase) Then
+                        ElseIf Regex.IsMatch(Mid(ctlType, 7, 1), "[efgk]", RegexOptions.IgnoreCase) Then
                             typelst.Add("image")
-                        ElseIf Regex.IsMatch(Mid(ctlType, 7), "[ij]", RegexOptions.IgnoreCase) Then
+                        ElseIf Regex.IsMatch(Mid(ctlType, 7, 1), "[ij]", RegexOptions.IgnoreCase) Then
                             typelst.Add("sound")
                         Else
                             typelst.Add("no type provided")
@@ -491,7 +492,7 @@ Public Class MARCConverter
                         Dim ctlType As String = marcdict.First(Function(kv) kv.Key = "leader").Value(0)
                         For Each sub_str As String In e.Subfield
                             Dim tmprng() As String = sub_str.Split("-"c)
-                            root008.Add(Mid(ctlType, CInt(tmprng.First), CInt(tmprng.Last) - CInt(tmprng.First) + 1))
+                            root008.Add(Mid(ctlType, CInt(tmprng.First) + 1, CInt(tmprng.Last) - CInt(tmprng.First) + 1))
                         Next
                         If root008.Count > 0 Then
                             If Not dccolde.ContainsKey(e.EleName) Then dccolde.Add(e.EleName, New List(Of String))
@@ -499,6 +500,7 @@ Public Class MARCConverter
                         End If
                     End If
                 Case "008"
+                    If Not marcdict.ContainsKey("008") Then Continue For
                     Dim root008 As New List(Of String)
                     Dim ctlType As String = marcdict.First(Function(kv) kv.Key = "008").Value(0)
                     For Each sub_str As String In e.Subfield
