@@ -25,6 +25,8 @@ Partial Public Class MCheckin
         DR = Comm.ExecuteReader
         DR.Read()
         strBibid = DR("bibid").ToString
+        DR.Close()
+        db.CloseConn()
 
         Try
             SelectCheck()
@@ -99,13 +101,13 @@ Partial Public Class MCheckin
                                     db.OpenConn()
                                     Comm = New OracleCommand(strSQL, db.Conn)
                                     Comm.Parameters.Add("pBind", bindid)
-                                    DR = Comm.ExecuteReader
+                                    DR = Comm.ExecuteReader(CommandBehavior.CloseConnection)
                                     While DR.Read
                                         strSQL = "select itemid from lib_srlcheckinitem where checkinid=:pChk"
                                         db.OpenConn()
                                         Comm = New OracleCommand(strSQL, db.Conn)
                                         Comm.Parameters.Add("pChk", DR("checkinid").ToString)
-                                        DR1 = Comm.ExecuteReader
+                                        DR1 = Comm.ExecuteReader(CommandBehavior.CloseConnection)
                                         While DR1.Read
                                             strSQL = "update lib_item set itemstatusid= :pStatus , itemclassid= :pClass, collectionid= :pColl, " & _
                                             "locationid = :pLoc, currentlocationid=:pCurrLoc " & _
@@ -122,13 +124,15 @@ Partial Public Class MCheckin
                                             Comm.ExecuteNonQuery()
                                             db.CloseConn()
                                         End While
+                                        DR1.Close()
                                     End While
+                                    DR.Close()
                                     db.CloseConn()
 
                                     strSQL = "select value from lib_parameter where key='DelItem'"
                                     db.OpenConn()
                                     Comm = New OracleCommand(strSQL, db.Conn)
-                                    DR = Comm.ExecuteReader
+                                    DR = Comm.ExecuteReader(CommandBehavior.CloseConnection)
                                     DR.Read()
                                     ' Only when the DelItem parameter is "0" are the barcodes of
                                     ' those member items replaced by "-". Any other value leaves
@@ -145,6 +149,7 @@ Partial Public Class MCheckin
                                         Comm.ExecuteNonQuery()
                                         db.CloseConn()
                                     End If
+                                    DR.Close()
                                     db.CloseConn()
 
                                     strSQL = "select indexingflag from lib_srlmarcholding where holdingid=:pHold"
@@ -154,6 +159,7 @@ Partial Public Class MCheckin
                                     DR = Comm.ExecuteReader()
                                     DR.Read()
                                     IndexFlag = DR("indexingflag").ToString
+                                    DR.Close()
                                     db.CloseConn()
                                     ' A blank or non-numeric indexingflag makes CDbl throw, which
                                     ' ends the whole batch in the Catch. Only a flag of 1 sets
@@ -259,13 +265,15 @@ Partial Public Class MCheckin
                 End If
             End If
         Catch ex As Exception
-            ' The grid is reloaded first. The message appears only when db.GetError returns text;
-            ' otherwise the exception ends here without any message.
+            ' The grid is reloaded first. The db.GetError text is shown when present; otherwise
+            ' the exception's own message is shown.
             loadCheck()
             errors = db.GetError
             If errors <> "" Then
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "05", formID, 2, "1") & vbNewLine & errors, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return
+            Else
+                MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
         End Try
 
@@ -387,6 +395,8 @@ Partial Public Class MCheckin
             If errors <> "" Then
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "05", formID, 3, "1") & vbNewLine & errors, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return
+            Else
+                MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
 
         End Try
@@ -411,6 +421,14 @@ Partial Public Class MCheckin
                     MessageBox.Show("Please select one position for inset issue.", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Else
                     MessageBox.Show("สามารถเลือกตำแหน่งที่ต้องการแทรกได้เพียงตำแหน่งเดียว", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                End If
+                Exit Sub
+            End If
+            If SelectedCheck(0).IndexOf("/"c) <> -1 Then
+                If BelsaVik.LocalSettings.Default.SysCulture.ToLower = "en" Then
+                    MessageBox.Show("Can not insert issue at this position.", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Else
+                    MessageBox.Show("ไม่สามารถแทรกวารสารที่ตำแหน่งนี้ได้", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 End If
                 Exit Sub
             End If
