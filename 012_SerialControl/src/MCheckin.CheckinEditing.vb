@@ -349,7 +349,7 @@ Partial Public Class MCheckin
         If Issue(0) <> "" Then
             Select Case Issue.Length
                 Case 1
-                    Dim status As String = StrStatus.Split(","c).ToString()
+                    Dim status As String = Fc.subSymbol(StrStatus).Split(","c)(0)
                     If status = "46" Then
                         If Issue(0).IndexOf("/"c) <> -1 Then
 
@@ -439,9 +439,11 @@ Partial Public Class MCheckin
                                 Continue For
                             Else
                                 strSQL = "update LIB_SRLCHECKIN set checkstatus=41 where checkinid=:checkinid"
+                                DbExe.OpenConn()
                                 Comm = New OracleCommand(strSQL, DbExe.Conn)
                                 Comm.Parameters.Add(New OracleParameter("checkinid", Issue(i)))
                                 Comm.ExecuteNonQuery()
+                                DbExe.CloseConn()
                                 ' Cancelling records the same history code, 19, that delete uses.
                                 Fc.saveHistory(Issue(i), 19)
                                 GoNext = True
