@@ -46,6 +46,7 @@ Partial Public Class MCheckin
                     Else
                         MessageBox.Show("วารสารฉบับนี้ ไม่สามารถรวมรายการได้", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     End If
+                    Exit Sub
                 End If
             Next
             ' end
@@ -129,7 +130,7 @@ Partial Public Class MCheckin
         Dim StrItem() As String
         StrItem = Fc.subSymbol(StrList).Split(",")
         ' Exactly one item must be selected.
-        If StrItem.Length = 1 Then
+        If StrItem.Length = 1 AndAlso StrItem(0) <> "" Then
             ' Unlike the Select filters, this expression leaves checkinid unquoted, so the value
             ' must be numeric. A count of 0 means the item is not a merged issue (issuetype 52).
             Dim icount As Integer = SrlDS.Tables("AllCheck").Compute("count(checkinid)", "checkinid = " & StrItem(0) & " and issuetype= 52")
@@ -297,7 +298,7 @@ Partial Public Class MCheckin
             Dim Tran As OracleTransaction = F.Conn.BeginTransaction()
             Comm.Transaction = Tran
             Dim CheckData, Check As Integer
-            Dim rs As OracleDataReader
+            Dim rs As OracleDataReader = Nothing
             Try
 
                 strSQL = "select startpur from LIB_SRLMARCHOLDING where holdingid=:holdingid"
@@ -366,8 +367,11 @@ Partial Public Class MCheckin
             Catch ex As Exception
                 errors = ex.Message
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "05", formID, 15, "1") & vbNewLine & errors, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                F.CloseConn()
                 Exit Try
+            Finally
+                If rs IsNot Nothing Then rs.Close()
+                Tran.Dispose()
+                F.CloseConn()
             End Try
         End If
     End Sub
