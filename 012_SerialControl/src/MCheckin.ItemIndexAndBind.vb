@@ -344,8 +344,8 @@ Partial Public Class MCheckin
 
                         Case Else
                             Dim aftBind As DataRow()
-                            aftBind = dt.Select("'Color'= 'blue' and orderno > " & dt.Rows(dtrow)("orderno").ToString)
-                            If aftBind.Length > 0 Then
+                            aftBind = dt.Select("['Color']= 'blue' and orderno > " & dt.Rows(dtrow)("orderno").ToString)
+                            If trFr <> -1 AndAlso aftBind.Length > 0 AndAlso Not ("," & oldBind).Contains("," & dt.Rows(dtrow)("checkinid").ToString & ",") Then
                                 If LocalSettings.Default.SysCulture.ToLower = "en" Then
                                     MessageBox.Show("Please select continue issue.", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                                 Else
@@ -367,6 +367,10 @@ Partial Public Class MCheckin
                 '-----------------------------------
                 dt = Nothing
 
+                strSQL = "select count(checkstatus) as cnt from lib_srlcheckin where checkinid in (" & Fc.subSymbol(StrList) & ") and checkstatus not in(46, 48) and (issuetype is null or issuetype <> '50')"
+                Comm = New OracleCommand(strSQL, sysDb.Conn)
+                bdNum = Comm.ExecuteScalar
+                If bdNum = 0 Then
                 ' Issues of the existing binding go back to checkstatus 46 with bindid NULL, since
                 ' Oracle stores '' as NULL. This runs before the count below, so those issues pass
                 ' the 46/48 check.
@@ -385,6 +389,7 @@ Partial Public Class MCheckin
                 Comm = New OracleCommand(strSQL, sysDb.Conn)
                 Comm.Parameters.Add(New OracleParameter("bindid", DR("bindid").ToString))
                 Comm.ExecuteNonQuery()
+                End If
             End If
 
             sysDb.CloseConn()
