@@ -53,6 +53,7 @@ Partial Public Class MCheckin
                         DR.Read()
                         issue = DR("bindid").ToString
                         DR.Close()
+                        Db.CloseConn()
                         Dim FrmBind As FrmBindPrint = New FrmBindPrint(Hold, Fc.subSymbol(StrList))
                         ' The cached AllCheck rows are dropped and reloaded only when the dialog
                         ' returns OK.
