@@ -136,6 +136,7 @@ Partial Public Class MCheckin
 
                                 If StrID0 = -1 Then
                                     StrID0 = b
+                                    If b = SrlDS.Tables("ThisHold").Rows.Count - 1 Then StrID1 = b
                                     SubBind &= .Rows(b)("checkinid").ToString & ","
                                 Else
                                     If b = SrlDS.Tables("ThisHold").Rows.Count - 1 Then
