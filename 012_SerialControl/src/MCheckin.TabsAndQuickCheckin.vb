@@ -110,6 +110,8 @@ Partial Public Class MCheckin
             If errors <> "" Then
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "05", formID, 5, "1") & vbCrLf & errors, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
+            Else
+                MessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
         End Try
     End Sub
@@ -220,6 +222,7 @@ Partial Public Class MCheckin
         TblCheck.Rows.Clear()
         StrList = ""
         StrIssue = ""
+        StrStatus = ""
         IntNoChk = 0
         PageLoad = ""
         For i As Integer = 0 To ObjCheckPage.Length - 1
@@ -369,6 +372,7 @@ Public Class QuickCheckin
                     If subf.IndexOf(ChrW(31) & "k") <> -1 Then msg = msg & FC.ChangeDisplay(.Item("cC3").ToString, FC.SplitSubF(subf, "k", 2), Lang) & " "
                     If subf.IndexOf(ChrW(31) & "j") <> -1 Then msg = msg & FC.ChangeDisplay(.Item("cC2").ToString, FC.SplitSubF(subf, "j", 2), Lang) & " "
                     If subf.IndexOf(ChrW(31) & "i") <> -1 Then msg = msg & FC.ChangeDisplay(.Item("cC1").ToString, FC.SplitSubF(subf, "i", 2), Lang) & ")"
+                    If subf.IndexOf(ChrW(31) & "i") = -1 Then msg &= ")"
                     msg &= vbCrLf & "ใช่หรือไม่"
                 End With
             End If
