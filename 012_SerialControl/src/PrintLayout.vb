@@ -60,12 +60,12 @@ Public Class PrintMarcLayout
     ''' centimetres.
     ''' </summary>
     Public Sub setReportLayout(rdlcName As String, printDoc As Drawing.Printing.PrintDocument)
-        Dim marginLeft As Double = printDoc.DefaultPageSettings.Margins.Left / 100 * 2.45
-        Dim marginRight As Double = printDoc.DefaultPageSettings.Margins.Right / 100 * 2.45
+        Dim marginLeft As Double = printDoc.DefaultPageSettings.Margins.Left / 100 * 2.54
+        Dim marginRight As Double = printDoc.DefaultPageSettings.Margins.Right / 100 * 2.54
         Dim marginTop As Double = printDoc.DefaultPageSettings.Margins.Top / 100 * 2.54
         Dim marginBottom As Double = printDoc.DefaultPageSettings.Margins.Bottom / 100 * 2.54
-        Dim paperWidth As Double = printDoc.DefaultPageSettings.PaperSize.Width / 100 * 2.45
-        Dim paperHeight As Double = printDoc.DefaultPageSettings.PaperSize.Height / 100 * 2.45
+        Dim paperWidth As Double = printDoc.DefaultPageSettings.PaperSize.Width / 100 * 2.54
+        Dim paperHeight As Double = printDoc.DefaultPageSettings.PaperSize.Height / 100 * 2.54
         Dim xNode As XmlNode
         Dim xDoc As New XmlDocument
         xDoc.Load(rdlcName)
