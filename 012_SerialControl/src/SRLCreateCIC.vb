@@ -120,12 +120,17 @@ Public Class SRLCreateCIC
             strSQL = "select freqtype from LIB_SRLFREQ where freqid=:freqid"
             Dim db As New BelsaVik.Database.DbExecute
             db.OpenConn(Nothing)
-            Comm = New Oracle.ManagedDataAccess.Client.OracleCommand(strSQL, db.Conn)  '建立command物件
-            Comm.Parameters.Add("freqid", FC.SplitSubF(subfield, "w", 2))
-            DR = Comm.ExecuteReader()
-            DR.Read()
-            freq = DR("freqtype")
-            db.CloseConn(Nothing)
+            Try
+                Comm = New Oracle.ManagedDataAccess.Client.OracleCommand(strSQL, db.Conn)  '建立command物件
+                Comm.Parameters.Add("freqid", FC.SplitSubF(subfield, "w", 2))
+                DR = Comm.ExecuteReader()
+                If DR.Read() Then
+                    freq = DR("freqtype")
+                End If
+            Finally
+                If DR IsNot Nothing Then DR.Close()
+                db.CloseConn(Nothing)
+            End Try
         End If
 
         Dim checkin As New SRLCreateCheckin_1(Hold, linenumber, freq, mode)
