@@ -94,7 +94,7 @@ Public Class SearchAdvance
                     If Not listTable.Contains("lib_srlmarcholding") Then listTable.Add("lib_srlmarcholding")
                     sqlWhere &= "and lib_srlmarcholding.bibid=lib_bibinfo.bibid and substr(leader,6,1)<>'d' " & _
                         "and lib_i" & tb.ToString & ".indexid=lib_p" & tb.ToString & ".indexid and lib_p" & tb.ToString & ".bibid=lib_bibinfo.bibid "
-                Case BelsaVik.AdvSearchFrom.BibID, BelsaVik.AdvSearchFrom.Language
+                Case BelsaVik.AdvSearchFrom.BibID, BelsaVik.AdvSearchFrom.Language, BelsaVik.AdvSearchFrom.Location
                     If Not listTable.Contains("lib_srlmarcholding") Then listTable.Add("lib_srlmarcholding")
                     sqlWhere &= "and lib_srlmarcholding.bibid=lib_bibinfo.bibid and substr(leader,6,1)<>'d' "
                 Case BelsaVik.AdvSearchFrom.ISBN
@@ -102,6 +102,11 @@ Public Class SearchAdvance
                     If Not listTable.Contains("lib_srlmarcholding") Then listTable.Add("lib_srlmarcholding")
                     sqlWhere &= " and lib_srlmarcholding.bibid=lib_bibinfo.bibid and substr(leader,6,1)<>'d' and lib_bibisbn.bibid=lib_bibinfo.bibid "
                 Case BelsaVik.AdvSearchFrom.Title
+                    If Not listTable.Contains("lib_ititle") Then listTable.Add("lib_ititle")
+                    If Not listTable.Contains("lib_ptitle") Then listTable.Add("lib_ptitle")
+                    If Not listTable.Contains("lib_srlmarcholding") Then listTable.Add("lib_srlmarcholding")
+                    sqlWhere &= "and lib_srlmarcholding.bibid=lib_bibinfo.bibid and substr(leader,6,1)<>'d' " & _
+                        "and lib_ititle.indexid=lib_ptitle.indexid and lib_ptitle.bibid=lib_bibinfo.bibid "
                 Case BelsaVik.AdvSearchFrom.BibType
                 Case BelsaVik.AdvSearchFrom.ContainAttachment
             End Select
@@ -116,7 +121,7 @@ Public Class SearchAdvance
                         Dim locationId As String = listLocation.FirstOrDefault(Function(o As FrmMainHoldingSearch.Locations) As Boolean
                                                                                    Return o.LocationName = ex.Value.Trim
                                                                                End Function).LocationID
-                        sqlWhere &= "and lib_item.locationid='" & Replace(locationId, "'", "''") & "' "
+                        sqlWhere &= "and lib_srlmarcholding.locationid='" & Replace(locationId, "'", "''") & "' "
                     Case SearchFacet.FacetType.Subject
                         If Not listTable.Contains("lib_isubject") Then listTable.Add("lib_isubject")
                         If Not listTable.Contains("lib_psubject") Then listTable.Add("lib_psubject")
