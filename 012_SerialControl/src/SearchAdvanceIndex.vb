@@ -78,7 +78,7 @@ Public Class SearchAdvanceIndex
 
                 searchResult = New List(Of FrmMainJindxSearch.SearchResult)
                 searchResult = (From r In dt Select New FrmMainJindxSearch.SearchResult() With {.bibid = r("bibid").ToString,
-                                                                                                .jmarcid = r("jmarcid").ToString,
+                                                                                                .jmarcid = If(dt.Columns.Contains("jmarcid"), r("jmarcid").ToString, ""),
                                                                                                 .title = r("title").ToString,
                                                                                                 .bibstatusid = r("bibstatusid").ToString
                                                                                                 }).ToList
@@ -118,7 +118,7 @@ Public Class SearchAdvanceIndex
                     If Not strFrom.Contains("lib_ptitle") Then strFrom.Add("lib_ptitle")
                     If Not strFrom.Contains("lib_srlmarcholding") Then strFrom.Add("lib_srlmarcholding")
                     strWhere += "and lib_srlmarcholding.bibid=lib_bibinfo.bibid and substr(leader,6,1)<>'d' and lib_ititle.indexid=lib_ptitle.indexid and lib_ptitle.bibid=lib_bibinfo.bibid and lib_bibinfo.mattypeid='2' "
-                Case BelsaVik.AdvSearchFrom.ID, BelsaVik.AdvSearchFrom.Language
+                Case BelsaVik.AdvSearchFrom.ID, BelsaVik.AdvSearchFrom.Language, BelsaVik.AdvSearchFrom.Location
                     If Not strFrom.Contains("lib_srlmarcholding") Then strFrom.Add("lib_srlmarcholding")
                     strWhere += "and lib_srlmarcholding.bibid=lib_bibinfo.bibid and substr(leader,6,1)<>'d' "
                 Case BelsaVik.AdvSearchFrom.Isn
@@ -139,7 +139,7 @@ Public Class SearchAdvanceIndex
                         If Not strFrom.Contains("lib_srlmarcholding") Then strFrom.Add("lib_srlmarcholding")
                         strWhere += "and lib_srlmarcholding.bibid=lib_bibinfo.bibid and substr(leader,6,1) <> 'd' "
                         Dim locationid As String = listLocation.FirstOrDefault(Function(o) o.LocationName = facet.Value.Trim).LocationID
-                        strWhere += "and lib_item.locationid='" + Replace(locationid, "'", "''") + "' "
+                        strWhere += "and lib_srlmarcholding.locationid='" + Replace(locationid, "'", "''") + "' "
 
                     Case SearchFacetIndex.FacetType.Subject
                         If Not strFrom.Contains("lib_isubject") Then strFrom.Add("lib_isubject")
