@@ -14,6 +14,10 @@ Public Class Usc1719
     Private Sub btnSuccess_Click(sender As Object, e As EventArgs) Handles btnSuccess.Click
         ' Appending "001" makes an empty box give "001"; the text is cut to its first three
         ' characters, so "1234" gives "123".
+        If TxtNum.Text <> "" AndAlso Not IsNumeric(TxtNum.Text) Then
+            MessageBox.Show(" ระบุเป็นตัวเลข", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
         Dim ret As String = Mid(TxtNum.Text & "001", 1, 3)
         RaiseEvent Success(ret)
         Dispose()
