@@ -17,7 +17,8 @@ Public Class UscHoldComboList
     End Sub
     Private Sub btnAccept_Click(sender As Object, e As EventArgs) Handles btnAccept.Click
         Dim ret As String = ""
-        Dim index As Integer = lsbValue.FindString(txtValue.Text)
+        Dim index As Integer = lsbValue.FindStringExact(txtValue.Text)
+        If index = -1 Then index = lsbValue.FindString(txtValue.Text)
         ' Typed text that starts no entry returns the value passed in, not the typed text.
         If index = -1 Then
             ret = prevValue
