@@ -124,8 +124,8 @@ Partial Public Class UscMARCHoldEditor
         ' An unsaved record has no current pattern to read, so there is nothing to look up.
         If _holdingID = "h########" Then Exit Sub
         Dim _rs() As String = Fc.CurrentPt(_holdingID)
-        Dim _holdid As String = CInt(_rs(0))
         If _rs(0) = "" Then Exit Sub
+        Dim _holdid As String = CInt(_rs(0))
 
         ' The MARC subfield delimiter is the unit separator Chr(31), so after this swap the search
         ' for Chr(31) & "w" finds subfield w of the holding's current pattern.
@@ -185,6 +185,7 @@ Partial Public Class UscMARCHoldEditor
                     strErr = db.GetError
                     If strErr <> "" Then
                         MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "05", formID, 4, "1") & vbNewLine & strErr, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        db.CloseConn()
                         Exit Sub
                     End If
                 End If
@@ -195,10 +196,12 @@ Partial Public Class UscMARCHoldEditor
                 cmbVendor.DisplayMember = "vdname"
                 cmbVendor.ValueMember = "vdid"
                 cmbVendor.DataSource = dt
-                With dt.Rows(0)
-                    ' The first returned row sets the vendor shown.
-                    cmbVendor.SelectedValue = .Item("vdid").ToString
-                End With
+                If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then
+                    With dt.Rows(0)
+                        ' The first returned row sets the vendor shown.
+                        cmbVendor.SelectedValue = .Item("vdid").ToString
+                    End With
+                End If
             Else
                 ' When there is no acquisition record, every vendor can be chosen, sorted by the
                 ' Thai name or else the English name.
@@ -208,6 +211,7 @@ Partial Public Class UscMARCHoldEditor
                     strErr = db.GetError
                     If strErr <> "" Then
                         MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "05", formID, 4, "2") & vbNewLine & strErr, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        db.CloseConn()
                         Exit Sub
                     End If
                 End If
@@ -217,6 +221,7 @@ Partial Public Class UscMARCHoldEditor
                 cmbVendor.DataSource = dt
             End If
         End If
+        db.CloseConn()
     End Sub
     Private Sub setWorksheet()
         ' Every editing control is on in Add and Edit modes and off in ViewDetail. Delete is only
