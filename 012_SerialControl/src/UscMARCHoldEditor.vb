@@ -81,7 +81,7 @@ Partial Public Class UscMARCHoldEditor
     ''' This calls into the Windows user32 library and injects synthetic mouse input at system
     ''' level. It acts on whatever lies under the cursor, not only on this control.
     ''' </summary>
-    Public Declare Sub mouse_event Lib "user32" (ByVal dwFlags As Long, ByVal dx As Long, ByVal dy As Long, ByVal cButtons As Long, ByVal dwExtraInfo As Long)
+    Public Declare Sub mouse_event Lib "user32" (ByVal dwFlags As Integer, ByVal dx As Integer, ByVal dy As Integer, ByVal cButtons As Integer, ByVal dwExtraInfo As IntPtr)
     ''' <summary>
     ''' These are separate bit flags (2, 4, 8 and 16) for dwFlags, so they can be combined with Or.
     ''' For example, MOUSEEVENTF_LEFTDOWN Or MOUSEEVENTF_LEFTUP gives &amp;H6, a press and release
