@@ -38,10 +38,14 @@ Partial Public Class UscMARCHoldEditor
             Dim txcm As Oracle.ManagedDataAccess.Client.OracleTransaction
             txcm = .Conn.BeginTransaction()
             cm.Transaction = txcm
+            Dim committed As Boolean = False
 
             Try
                 If cmbLocation.Enabled Then
-                    If Not cmbLocation.SelectedValue.ToString = loc Then
+                    cm.CommandText = "select locationid from lib_srlmarcholding where holdingid=:holdingid"
+                    cm.Parameters.Clear()
+                    cm.Parameters.Add(New OracleParameter("holdingid", _holdingID))
+                    If Not Convert.ToString(cm.ExecuteScalar) = loc Then
                         strSQL = "select count(locationid) from lib_srlmarcholding "
                         ' SUBSTR is 1-based, so position 6 is MARC leader position 05 (record
                         ' status). Rows marked 'd' are left out of the count.
@@ -52,6 +56,8 @@ Partial Public Class UscMARCHoldEditor
                         cm.Parameters.Add(New OracleParameter("locationid", loc))
                         If CInt(cm.ExecuteScalar) = 1 Then
                             MessageBox.Show(getMessage("สถานที่จัดเก็บไม่สามารถซ้ำได้", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation))
+                            txcm.Rollback()
+                            .CloseConn()
                             Return
                         End If
                     End If
@@ -111,6 +117,7 @@ Partial Public Class UscMARCHoldEditor
                 ' The commit happens before the history entry and the patterns are saved, so those
                 ' two steps are not part of this transaction.
                 txcm.Commit()
+                committed = True
                 .CloseConn()
                 isOK = True
                 isSave = True
@@ -132,8 +139,10 @@ Partial Public Class UscMARCHoldEditor
             Catch ex As Exception
                 errmsg = ex.Message
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "05", formID, 22, "1") & vbCrLf & errmsg, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                txcm.Rollback()
-                .CloseConn()
+                If Not committed Then
+                    txcm.Rollback()
+                    .CloseConn()
+                End If
             End Try
             ' These steps run whether or not the save succeeded.
             _mode = SerialMode.view
