@@ -88,7 +88,7 @@ Public Class VerifyJTag
                 End If
 
                 If datasub.Count(Function(s) Mid(s, 1, 1) = Mid(item, 1, 1)) > 1 Then
-                    If BelsaVik.InitialLoadData.dsArticle.Subfield.Any(Function(r) r.TagID = tagid AndAlso r.Subfield = Mid(item, 1, 1) AndAlso r.Repeatable = False) Then
+                    If BelsaVik.InitialLoadData.dsArticle.Subfield.Any(Function(r) r.TagID = tagid AndAlso r.Subfield.ToLower = Mid(item, 1, 1).ToLower AndAlso r.Repeatable = False) Then
                         Return BelsaVik.MessageLanguage.getMessage([GetType], "เขตข้อมูลย่อย {0} ในเขตข้อมูล {1} ไม่สามารถซ้ำได้", Mid(item, 1, 1), tagid)
                     End If
                 End If
