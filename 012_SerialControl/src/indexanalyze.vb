@@ -51,7 +51,7 @@ Public Class indexanalyze
             If ctrlTag > "009" Then
                 bibid = bibid.Substring(2).Trim       ' ###### ตัดตำแหน่ง 2 ตัวแรกออก ######
                 bibid = Regex.Match(bibid, "\x1F(a.*?)(\x1F|$)").ToString ' ######  ดึงเฉพาะข้อมูลย่อย a ######
-                bibid = bibid.Trim(Chr(31)).Substring(1)
+                If bibid <> "" Then bibid = bibid.Trim(Chr(31)).Substring(1)
                 ' Only subfield a is kept, without its code, punctuation, symbols or whitespace.
                 ' For example, indicators followed by $a "12-34 " and then $b give "1234".
                 bibid = Regex.Replace(bibid, "[\p{P}\p{S}\s]", "")              ' ###### ตัดเครื่องหมายวรรคตอนและอักขระที่ไม่ใช่อักษร ตัวเลขออก ######
@@ -783,7 +783,7 @@ Public Class indexanalyze
 
         For Each keyPair As KeyValuePair(Of String, List(Of String)) In marcDict
             ' Tags from 900 up are not checked.
-            If keyPair.Key >= "900" Then Continue For
+            If keyPair.Key <> "leader" AndAlso keyPair.Key >= "900" Then Continue For
             For Each fieldValue As String In keyPair.Value
                 Select Case keyPair.Key
                     Case "leader"
@@ -988,7 +988,7 @@ Public Class indexanalyze
         Ind2 = ""
         For Each keyPair As KeyValuePair(Of String, List(Of String)) In marcDict
             ' ##### ถ้าเป็น Tag Repeat ไม่ต้อง Check แล้วไปตรวจสอบกัน ระดับ Bibid #####
-            If keyPair.Key >= "900" Then Continue For
+            If keyPair.Key <> "leader" AndAlso keyPair.Key >= "900" Then Continue For
 
             Select Case keyPair.Key
                 Case "leader"
