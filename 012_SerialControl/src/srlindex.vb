@@ -112,7 +112,7 @@ Public Class SRLIndex
                                 For Each x In result
                                     If x <> "" Then
                                         If InStr(x.Substring(0, 1), "t", CompareMethod.Text) = 1 Then
-                                            x = replaceText(subfield, "0")
+                                            x = replaceText(Chr(31) & x, "0")
 
                                             phrasesort = LCase(x)
                                             numbersort = spritNumber(phrasesort)
@@ -367,7 +367,7 @@ Public Class SRLIndex
                     If strInput.LastIndexOf(".") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
                     If strInput.LastIndexOf("/") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
                     If strInput.LastIndexOf(",") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
-                    If strInput.LastIndexOf("--") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
+                    If strInput.LastIndexOf("--") = strInput.Length - 2 And strInput.Length > 1 Then strInput = strInput.Remove(strInput.Length - 2, 2)
                     If strInput.LastIndexOf(".") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
                     If strInput.LastIndexOf("/") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
                     If strInput.LastIndexOf(",") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
@@ -462,6 +462,7 @@ Public Class SRLIndex
 
 
             result = sep.Split(subfield)
+            Val = ""
             For Each x In result
                 If x <> "" Then
                     If InStr(x.Substring(0, 1), indc, CompareMethod.Text) = 0 Then
@@ -469,6 +470,7 @@ Public Class SRLIndex
                     End If
                 End If
             Next
+            subfield = Val
         Next
         Val = Val
 
