@@ -98,17 +98,16 @@ Public Class PopupSearchTextBox
         If oDataTable.Rows.Count > 0 Then
             Me.DGV.Visible = True
         Else
+            Me.DGV.Visible = False
+            Me.Height = 13
             Return
         End If
         DGV.DataSource = oDS.Tables(0)
 
         FormatDGV()
 
-        If Me.DGV.Rows.Count <= 10 Then
-            ' 148 is the designer height: 13 for the text box plus 135 for the grid docked below
-            ' it.
-            Me.Height = 148
-        End If
+        ' 148 is the designer height: 13 for the text box plus 135 for the grid docked below it.
+        Me.Height = 148
 
     End Sub
     Private Sub FormatDGV()
@@ -144,13 +143,16 @@ Public Class PopupSearchTextBox
     Private Sub txtIsian_TextChanged(sender As Object, e As EventArgs) Handles txtIsian.TextChanged
         Dim oStr As String
         oStr = Me.txtIsian.Text
+        If selected Then Return
         SearchData(oStr)
     End Sub
     ''' <summary>
-    ''' Setting Text raises TextChanged, so picking a row also runs a search for the chosen value.
+    ''' Setting Text raises TextChanged; the selected flag keeps that from running a new search.
     ''' </summary>
     Private Sub Puts(ByVal oText As String)
+        selected = True
         Me.txtIsian.Text = oText
+        selected = False
     End Sub
     Private Sub SearchTextBox_GotFocus(sender As Object, e As EventArgs) Handles txtIsian.GotFocus
         Me.DGV.Visible = False
@@ -161,7 +163,8 @@ Public Class PopupSearchTextBox
         Me.DGV.Visible = False
         Me.Height = 13
         ' Cells(1) is the name column because SearchData selects the id first and the name second.
-        Puts(DGV.SelectedRows(0).Cells(1).Value)
+        If DGV.CurrentRow Is Nothing Then Return
+        Puts(DGV.CurrentRow.Cells(1).Value)
     End Sub
 
     Private Sub DGV_KeyDown(sender As Object, e As KeyEventArgs) Handles DGV.KeyDown
