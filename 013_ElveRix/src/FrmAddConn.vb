@@ -23,6 +23,8 @@ Public NotInheritable Class FrmAddConn
         Me.connFile = connFile
         Ds = New DataSet
         Ds.ReadXml(connFile)
+        ' A file whose last connection was deleted holds no table.
+        If Ds.Tables.Count = 0 Then Ds.Tables.Add("Connection").Columns.AddRange({New DataColumn("ID"), New DataColumn("Name"), New DataColumn("Host"), New DataColumn("Default")})
     End Sub
     ''' <summary>
     ''' Constructor สำหรับแก้ไข connector ที่ใช้งานอยู่
@@ -114,8 +116,8 @@ Public NotInheritable Class FrmAddConn
         Select Case isNew
             Case True
                 ' IDs are stored as strings and the new ID is the highest plus one, e.g. "1" and
-                ' "3" give 4. Max throws on an empty table, and CInt fails on a non-numeric ID.
-                Dim num As Integer = Ds.Tables(0).AsEnumerable.Max(Function(r) CInt(r.Field(Of String)("ID")))
+                ' "3" give 4. An empty table gives 1, and CInt fails on a non-numeric ID.
+                Dim num As Integer = Ds.Tables(0).AsEnumerable.Select(Function(r) CInt(r.Field(Of String)("ID"))).DefaultIfEmpty(0).Max()
                 ' Values follow the column order ID, Name, Host, and a fourth column set to "0".
                 Ds.Tables(0).Rows.Add(num + 1, db, ip, "0")
                 Ds.WriteXml(connFile)
