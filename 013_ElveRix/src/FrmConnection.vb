@@ -45,7 +45,8 @@ Public NotInheritable Class FrmConnection
                     _serverName = dr("host").ToString
                 Else
                     ' With no default row, the first row in the loaded order is used.
-                    _serverName = dtCon.AsEnumerable.FirstOrDefault()("host").ToString
+                    Dim first = dtCon.AsEnumerable.FirstOrDefault()
+                    If first IsNot Nothing Then _serverName = first("host").ToString
                 End If
             End If
             Return _serverName
@@ -60,7 +61,8 @@ Public NotInheritable Class FrmConnection
                 If dr IsNot Nothing Then
                     _serviceName = dr("name").ToString
                 Else
-                    _serviceName = dtCon.AsEnumerable.FirstOrDefault()("name").ToString
+                    Dim first = dtCon.AsEnumerable.FirstOrDefault()
+                    If first IsNot Nothing Then _serviceName = first("name").ToString
                 End If
             End If
             Return _serviceName
@@ -72,7 +74,12 @@ Public NotInheritable Class FrmConnection
         ds.ReadXml(connFile)
         ' Sorts the default row first, since a space sorts before "0", and the rest by name, e.g.
         ' " - b" before "0 - a". CopyToDataTable throws if the file holds no rows.
-        dtCon = (From r In ds.Tables(0) Order By If(r("default").ToString = "1", " ", "0") & " - " & r.Item("name").ToString).CopyToDataTable
+        If ds.Tables.Count = 0 OrElse ds.Tables(0).Rows.Count = 0 Then
+            dtCon = New DataTable("Connection")
+            dtCon.Columns.Add("ID") : dtCon.Columns.Add("Name") : dtCon.Columns.Add("Host") : dtCon.Columns.Add("Default")
+        Else
+            dtCon = (From r In ds.Tables(0) Order By If(r("default").ToString = "1", " ", "0") & " - " & r.Item("name").ToString).CopyToDataTable
+        End If
         dgvConnection.DataSource = dtCon
     End Sub
 
