@@ -3,7 +3,7 @@ Imports BelsaVik
 
 Public NotInheritable Class FrmLogin
 
-    Private loginFail As Integer = 0
+    Private loginFail As New Dictionary(Of String, Integer)
 
     Public Sub New()
 
@@ -97,10 +97,10 @@ Public NotInheritable Class FrmLogin
                 MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "ชื่อผู้ใช้ไม่ถูกต้อง"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Return False
             ElseIf dt.Rows(0)("password").ToString <> MD5.GetHast(password) Then
-                loginFail += 1
+                loginFail(username.ToLower) = If(loginFail.ContainsKey(username.ToLower), loginFail(username.ToLower), 0) + 1
                 MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "รหัสผ่านไม่ถูกต้อง"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
-                If loginFail = 3 Then
+                If loginFail(username.ToLower) >= 3 Then
                     LockOfficer(username, dt.Rows(0)("officerid").ToString)
                 End If
 
@@ -208,7 +208,7 @@ Public NotInheritable Class FrmLogin
 
                 sqlDB.CloseConn()
 
-                loginFail = 0
+                loginFail.Remove(UserName.ToLower)
                 result = True
             Catch ex As Exception
                 Trans.Rollback()
@@ -265,7 +265,7 @@ Public NotInheritable Class FrmLogin
 
                 sqlDB.CloseConn()
 
-                loginFail = 0
+                loginFail.Clear()
                 result = True
             Catch ex As Exception
                 Trans.Rollback()
@@ -279,6 +279,8 @@ Public NotInheritable Class FrmLogin
     End Function
 
     Private Function getVirtualID() As KeyValuePair(Of String, String)
+        ' The login's worker asks; the windows below open on the login's own thread.
+        If InvokeRequired Then Return CType(Invoke(New Func(Of KeyValuePair(Of String, String))(AddressOf getVirtualID)), KeyValuePair(Of String, String))
         'หา Notebook ก่อน
         Dim strSql As String = "select count(clientid) from lib_client where mcaddress=:mcaddress and status=0 "
         Dim sqlDB As New Database.DbExecute
@@ -334,7 +336,7 @@ Public NotInheritable Class FrmLogin
         If Not System.IO.Directory.Exists(My.Application.Info.DirectoryPath + "/DbOffline") Then System.IO.Directory.CreateDirectory(My.Application.Info.DirectoryPath + "/DbOffline")
 
         '*** Create Officer.xml file ***
-        SQLCmd = "select officerid, username, password, offgrpid from lib_ptofficer"
+        SQLCmd = "select officerid, username, password, offgrpid from lib_ptofficer where officerstatus = '1' and (lockflag is null or lockflag <> '1')"
         Dim dt As DataTable = sqlDB.GetRows(SQLCmd)
         If dt Is Nothing Then
             ErrMsg = sqlDB.GetError
@@ -427,7 +429,7 @@ Public NotInheritable Class FrmLogin
         SQL = "select versionid, versionname, builddate, times from upd_version where activeflag=1 order by versionid desc"
         dt = New Database.DbExecute().GetRows(SQL)
 
-        If dt.Rows.Count > 0 Then
+        If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then
 
             Dim newVersion As String = dt.Rows(0)("versionname").ToString
 
@@ -612,7 +614,8 @@ Public NotInheritable Class FrmLogin
     Private Sub bgwLoading_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgwLoading.RunWorkerCompleted
         lblLoading.Visible = False
         ProgressBar1.Visible = False
-        Dim result As Object = e.Result
+        If e.Error IsNot Nothing Then MessageBox.Show(e.Error.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Dim result As Object = If(e.Error Is Nothing, e.Result, False)
 
         If result Then
             Me.Visible = False
