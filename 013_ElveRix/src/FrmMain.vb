@@ -514,7 +514,7 @@ Public NotInheritable Class FrmMain
         Dim centerHeight As Single = btnShortcut.Height / 2
 
         ' Measure the size of the ButtonText
-        Dim textsize As SizeF = e.Graphics.MeasureString(btnShortcut.Text, Font)
+        Dim textsize As SizeF = e.Graphics.MeasureString(btnShortcut.Text, btnShortcut.Font)
 
         ' Clear the button
         e.Graphics.Clear(btnShortcut.BackColor)
