@@ -38,7 +38,7 @@ Public NotInheritable Class FrmProxy
             End If
             ' IsNumeric also accepts decimals, which CInt then rounds, so "8080.6" is saved as
             ' 8081.
-            If IsNumeric(Me.txtPort.Text) = True Then
+            If IsNumeric(Me.txtPort.Text) = True AndAlso CDbl(Me.txtPort.Text) >= 1 AndAlso CDbl(Me.txtPort.Text) <= 65535 Then
 
             Else
                 MessageBox.Show(MyBase.getMessage("หมายเลข Port ต้องเป็นตัวเลขเท่านั้น"), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
