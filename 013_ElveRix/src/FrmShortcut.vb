@@ -203,7 +203,7 @@ Public NotInheritable Class FrmShortcut
                               Order By c.Location.Y
 
                 ' Already scrolled to the top.
-                If btnList.First.Visible Then Return
+                If Not btnList.Any OrElse btnList.First.Visible Then Return
                 'enable first element
                 Dim startPos As Boolean = False
                 For i As Integer = 0 To btnList.Count - 1
@@ -231,7 +231,7 @@ Public NotInheritable Class FrmShortcut
                               Order By c.Location.Y
 
                 ' Already scrolled to the bottom.
-                If btnList.Last.Visible Then Return
+                If Not btnList.Any OrElse btnList.Last.Visible Then Return
                 Dim startPos As Boolean = False
                 For i As Integer = btnList.Count - 1 To 0 Step -1
                     If btnList.ElementAtOrDefault(i).Visible AndAlso Not startPos Then
@@ -302,14 +302,14 @@ Public NotInheritable Class FrmShortcut
     End Sub
 
     Public Sub ConfigMenu()
-        With New FrmPinConfig
-            If .ShowDialog = Windows.Forms.DialogResult.OK Then
+        Using dlg As New FrmPinConfig
+            If dlg.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' This is read only after OK, with a default of "1" when the setting was never
                 ' saved.
                 Dim usePin As String = GetSetting(My.Application.Info.ProductName, "PinMenu", "usepin", "1")
                 RaiseEvent UsePinChanged(usePin = "1")
             End If
-        End With
+        End Using
     End Sub
 
     Private Sub FrmShortcut_MouseLeave(sender As Object, e As EventArgs) Handles Me.MouseLeave
@@ -340,6 +340,8 @@ Public NotInheritable Class FrmShortcut
             If RemoveShortcut(pinInfo.PinID, BelsaVik.Member.Users.UserID) Then
                 ' The label is dropped only after RemoveShortcut reports success.
                 Me.Controls.Remove(sender1)
+                sender1.Dispose()
+                updateShortcutMenu(NevigateState.First)
             End If
         End If
     End Sub
