@@ -92,7 +92,7 @@ Public NotInheritable Class FrmVersion
                 Dim Ass As System.Reflection.Assembly = System.Reflection.Assembly.LoadFrom(path)
                 v = Ass.GetName.Version
             End If
-            If v.Revision > 1 Then
+            If v.Revision > 0 Then
                 Return String.Format("{0}.{1}.{2}.{3}", v.Major, v.Minor, v.Build, v.Revision)
             Else
                 Return String.Format("{0}.{1}.{2}", v.Major, v.Minor, v.Build)
