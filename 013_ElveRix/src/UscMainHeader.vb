@@ -672,6 +672,8 @@ Public Class UscMainHeader
         pc.AddArc(rect.X + border, rect.Height - cornerdimension - border, cornerdimension, cornerdimension, 90, 90)
         pc.CloseFigure()
         grphs.DrawPath(pi, pc)
+        pc.Dispose()
+        pi.Dispose()
     End Sub
 
 #End Region
