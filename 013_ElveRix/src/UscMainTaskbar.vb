@@ -76,6 +76,7 @@ Public Class UscMainTaskbar
         Dim Item = pnlTask.Controls.Cast(Of Control).FirstOrDefault(Function(c) CInt(c.Tag) = hashcode)
         If Item IsNot Nothing Then
             pnlTask.Controls.Remove(Item)
+            Item.Dispose()
             updateTaskMenu(NevigateState.First)
         End If
     End Sub
@@ -180,6 +181,8 @@ Public Class UscMainTaskbar
         pth.AddArc(Rect.X + margin, Rect.Height - radius - margin, radius, radius, 90, 90)
         pth.CloseFigure()
         e.Graphics.DrawPath(pen, pth)
+        pth.Dispose()
+        pen.Dispose()
     End Sub
 #End Region
 
