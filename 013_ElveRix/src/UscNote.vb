@@ -54,11 +54,11 @@ Public Class UscNote
             ' screen shows the reverse of this order. Checking ASC therefore sorts descending
             ' here.
             If (rdbAsc.Checked = True) Then
-                ' The key joins postdate and noteid as text, so same-day ties compare by digits.
-                ' Noteid 9 sorts after noteid 10 because "9" is greater than "1".
-                listNote = From o In dtNote Order By (o("postdate").ToString & o("noteid").ToString) Descending
+                ' The key is postdate as text, then noteid as a number, so same-day ties follow
+                ' the numeric ID.
+                listNote = From o In dtNote Order By o("postdate").ToString Descending, CDec(o("noteid")) Descending
             Else
-                listNote = From o In dtNote Order By (o("postdate").ToString & o("noteid").ToString) Ascending
+                listNote = From o In dtNote Order By o("postdate").ToString Ascending, CDec(o("noteid")) Ascending
             End If
             Panel2.Controls.Clear()
             For Each nt As DataRow In listNote
@@ -96,6 +96,7 @@ Public Class UscNote
         currentID = noteID
         btnAdd.Text = "Update note"
         ' Clearing the viewer form makes the next Public click open a new one for this note's ID.
+        If (frmViewer IsNot Nothing) Then frmViewer.Dispose()
         frmViewer = Nothing
     End Sub
 
@@ -119,9 +120,8 @@ Public Class UscNote
         Else
             Dim listNote As EnumerableRowCollection(Of DataRow) = dtNote.AsEnumerable()
             If keyword <> "" Then
-                ' Characters such as * ? # [ in the keyword act as pattern characters, not
-                ' literals.
-                listNote = From o In listNote Where o("message").ToString Like "*" & keyword & "*"
+                ' The keyword is matched as literal text.
+                listNote = From o In listNote Where o("message").ToString.Contains(keyword)
             End If
 
             If owner <> "All" Then
@@ -163,7 +163,7 @@ Public Class UscNote
             lstParam = {New SQLParam(":message", txtNote.Text.Trim, OracleDbType.Varchar2, 100), _
                         New SQLParam(":owner", Users.UserID, OracleDbType.Varchar2, 100), _
                         New SQLParam(":privacy", If(rdbPrivate.Checked, 0, 1).ToString, OracleDbType.Varchar2, 100), _
-                        New SQLParam(":expiredate", dtpExpire.Value.ToString("yyyyMMdd"), OracleDbType.Varchar2, 100)}
+                        New SQLParam(":expiredate", dtpExpire.Value.ToString("yyyyMMdd", New CultureInfo("th-TH")), OracleDbType.Varchar2, 100)}
             Dim getParam As Dictionary(Of String, String) = db.ExecuteReturn(strSQL, lstParam, _
                                           {New SQLParam(":noteid", currentID, OracleDbType.Varchar2, 100)})
 
@@ -181,7 +181,7 @@ Public Class UscNote
             strSQL &= "where noteid=:noteid"
             lstParam = {New SQLParam(":message", txtNote.Text.Trim, OracleDbType.Varchar2, 100), _
                         New SQLParam(":privacy", If(rdbPrivate.Checked, 0, 1).ToString, OracleDbType.Varchar2, 100), _
-                        New SQLParam(":expiredate", dtpExpire.Value.ToString("yyyyMMdd"), OracleDbType.Varchar2, 100), _
+                        New SQLParam(":expiredate", dtpExpire.Value.ToString("yyyyMMdd", New CultureInfo("th-TH")), OracleDbType.Varchar2, 100), _
                         New SQLParam(":noteid", currentID, OracleDbType.Varchar2, 100)}
             db.Execute(strSQL, lstParam)
 
@@ -193,10 +193,12 @@ Public Class UscNote
 
         End If
 
-        ' The note's shares are always rebuilt from scratch. Saving without opening the viewer
-        ' dialog during this edit, or saving as private, leaves the note with no viewer rows.
-        strSQL = "delete lib_noteview where noteid=:noteid"
-        db.Execute(strSQL, {New SQLParam(":noteid", currentID, OracleDbType.Varchar2, 100)})
+        ' The note's shares are rebuilt from scratch when viewers were chosen during this edit.
+        ' Saving as private leaves the note with no viewer rows.
+        If (rdbPrivate.Checked = True) OrElse (frmViewer IsNot Nothing AndAlso frmViewer.Viewers IsNot Nothing) Then
+            strSQL = "delete lib_noteview where noteid=:noteid"
+            db.Execute(strSQL, {New SQLParam(":noteid", currentID, OracleDbType.Varchar2, 100)})
+        End If
 
         If (rdbPublic.Checked = True) AndAlso frmViewer IsNot Nothing AndAlso frmViewer.Viewers IsNot Nothing Then
             For Each view In frmViewer.Viewers
@@ -209,6 +211,7 @@ Public Class UscNote
         currentID = ""
         txtNote.Text = ""
         btnAdd.Text = "Fill note"
+        If (frmViewer IsNot Nothing) Then frmViewer.Dispose()
         frmViewer = Nothing
 
         loadNotes()
