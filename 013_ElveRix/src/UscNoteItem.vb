@@ -31,6 +31,7 @@ Public Class UscNoteItem
             End If
             Exit Sub
         End If
+        If dt.Rows.Count = 0 Then Exit Sub
         Dim dr As DataRow = dt.Rows(0)
         ' The photo URL lookup runs off the UI thread. This is started once per control, from the
         ' constructor.
@@ -63,7 +64,7 @@ Public Class UscNoteItem
     End Sub
 
     Private Sub TableLayoutPanel1_Paint(sender As Object, e As PaintEventArgs) Handles TableLayoutPanel1.Paint
-        Dim rect = e.ClipRectangle
+        Dim rect = TableLayoutPanel1.ClientRectangle
         e.Graphics.DrawRectangle(Pens.Gainsboro, New Rectangle(0, 0, rect.Width - 1, rect.Height - 1))
     End Sub
 
@@ -73,8 +74,9 @@ Public Class UscNoteItem
     End Sub
 
     Private Sub BackgroundWorker1_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        strSQL = "select download from lib_fileurl where groupname='Member' "
-        Dim strURL As String = db.GetResult(strSQL)
+        Dim strUrlSQL As String = "select download from lib_fileurl where groupname='Member' "
+        Dim dbUrl As New DbExecute
+        Dim strURL As String = dbUrl.GetResult(strUrlSQL)
         ' Adding the current ticks makes each URL unique, so the browser fetches the photo again
         ' instead of reusing a cached copy.
         strURL &= "/" & e.Argument & "?r=" & Now.Ticks.ToString
