@@ -103,8 +103,8 @@ Public Class UscRoundMenu
         Dim path As New GraphicsPath()
         If flip Then
             ' Flipped shape: straight top edge and rounded bottom corners.
-            path.AddLine(rect.X, rect.Y, rect.Width, rect.Y)
-            path.AddArc(rect.Width - radius, rect.Height - radius, CSng(radius), CSng(radius), 0.0F, 90.0F)
+            path.AddLine(rect.X, rect.Y, rect.X + rect.Width, rect.Y)
+            path.AddArc(rect.X + rect.Width - radius, rect.Height - radius, CSng(radius), CSng(radius), 0.0F, 90.0F)
             path.AddArc(rect.X, rect.Height - radius, CSng(radius), CSng(radius), 90.0F, 90.0F)
             path.CloseFigure()
         Else
@@ -129,6 +129,10 @@ Public Class UscRoundMenu
         End If
         e.Graphics.FillPath(backBrush, path)
         e.Graphics.DrawString(Text, textFont, foreBrush, rect, sf)
+        foreBrush.Dispose()
+        backBrush.Dispose()
+        path.Dispose()
+        sf.Dispose()
     End Sub
 
     ''' <summary>
