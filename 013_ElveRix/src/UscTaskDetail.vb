@@ -88,13 +88,21 @@ Public NotInheritable Class UscTaskDetail
         Dim br As New SolidBrush(Color.Black)
         nameRect.Width -= 4
         e.Graphics.DrawString(_detailName, textFont, br, nameRect, sf)
+        sf.Dispose()
+        br.Dispose()
         sf = New StringFormat With {.Alignment = StringAlignment.Far, .LineAlignment = StringAlignment.Near}
         br = New SolidBrush(Color.FromArgb(51, 153, 204))
         countRect.Width -= 4
         ' DetailCount is a string and is drawn as given, with no number formatting.
         e.Graphics.DrawString(_detailCount, textFont, br, countRect, sf)
+        textFont.Dispose()
+        sf.Dispose()
+        br.Dispose()
         br = New SolidBrush(Color.Gainsboro)
-        e.Graphics.DrawLine(New Pen(br), arrowRect.Left, arrowRect.Top + 2, arrowRect.Left, arrowRect.Bottom - 2)
+        Dim linePen As New Pen(br)
+        e.Graphics.DrawLine(linePen, arrowRect.Left, arrowRect.Top + 2, arrowRect.Left, arrowRect.Bottom - 2)
+        linePen.Dispose()
+        br.Dispose()
         arrowRect.X += 4
         arrowRect.Width -= 8
         arrowRect.Y = countRect.Top - 4
@@ -106,6 +114,8 @@ Public NotInheritable Class UscTaskDetail
         path.CloseFigure()
         br = New SolidBrush(Color.FromArgb(51, 153, 204))
         e.Graphics.FillPath(br, path)
+        br.Dispose()
+        path.Dispose()
         If isHover Then ControlPaint.DrawBorder3D(e.Graphics, New Rectangle(rect.X - 2, rect.Y - 2, rect.Width + 4, rect.Height + 4), Border3DStyle.Etched)
     End Sub
 End Class
