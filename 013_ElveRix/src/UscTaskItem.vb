@@ -141,13 +141,18 @@ Public NotInheritable Class UscTaskItem
         Dim br As New SolidBrush(Color.Black)
         nameRect.Width -= 4
         e.Graphics.DrawString(_taskName, textFont, br, nameRect, sf)
+        sf.Dispose()
         sf = New StringFormat With {.Alignment = StringAlignment.Far, .LineAlignment = StringAlignment.Near}
+        br.Dispose()
         br = New SolidBrush(Color.FromArgb(51, 153, 204))
         countRect.Width -= 4
         ' For example, 12345 shows as "12,345" and 0 shows as "0".
         e.Graphics.DrawString(_taskCount.ToString("#,##0"), textFont, br, countRect, sf)
+        br.Dispose()
         br = New SolidBrush(Color.Gainsboro)
-        e.Graphics.DrawLine(New Pen(br), arrowRect.Left, arrowRect.Top + 2, arrowRect.Left, arrowRect.Bottom - 2)
+        Using pn As New Pen(br)
+            e.Graphics.DrawLine(pn, arrowRect.Left, arrowRect.Top + 2, arrowRect.Left, arrowRect.Bottom - 2)
+        End Using
         arrowRect.X += 4
         arrowRect.Width -= 8
         ' The triangle is 8 pixels tall and centred on the line between name and count, inset
@@ -164,10 +169,19 @@ Public NotInheritable Class UscTaskItem
             path.AddLine(arrowRect.Left + arrowRect.Width, arrowRect.Top, arrowRect.Left + CInt(arrowRect.Width / 2), arrowRect.Top + arrowRect.Height)
         End If
         path.CloseFigure()
+        br.Dispose()
         br = New SolidBrush(Color.FromArgb(51, 153, 204))
-        e.Graphics.DrawPath(New Pen(br, 1.0F), path)
+        Using pn As New Pen(br, 1.0F)
+            e.Graphics.DrawPath(pn, path)
+        End Using
+        path.Dispose()
+        br.Dispose()
         br = New SolidBrush(Color.Gainsboro)
-        e.Graphics.DrawLine(New Pen(br), lineRect.Left, lineRect.Bottom, lineRect.Right, lineRect.Bottom)
+        Using pn As New Pen(br)
+            e.Graphics.DrawLine(pn, lineRect.Left, lineRect.Bottom, lineRect.Right, lineRect.Bottom)
+        End Using
+        br.Dispose()
+        sf.Dispose()
         If isHover Then ControlPaint.DrawBorder3D(e.Graphics, New Rectangle(rect.X - 2, rect.Y - 2, rect.Width + 4, rect.Height + 4), Border3DStyle.Etched)
     End Sub
 
@@ -184,7 +198,11 @@ Public NotInheritable Class UscTaskItem
         Else
             ' Removing from the end keeps the indices still to be visited valid.
             For i As Integer = Parent.Controls.Count - 1 To 0 Step -1
-                If Parent.Controls(i) IsNot Me Then Parent.Controls.RemoveAt(i)
+                If Parent.Controls(i) IsNot Me Then
+                    Dim removed As Control = Parent.Controls(i)
+                    Parent.Controls.RemoveAt(i)
+                    removed.Dispose()
+                End If
             Next
             If Not _taskExpand Then Return
             top = Me.Top + Height
