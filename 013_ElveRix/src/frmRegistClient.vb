@@ -101,7 +101,7 @@ Public Class FrmRegistClient
         Dim db As New DbExecute
         Dim dt As DataTable = db.GetRows(sql)
         If db.GetError <> "" Then
-            MessageBox.Show(String.Format(db.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Error))
+            MessageBox.Show(db.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else
             If Not IsNothing(dt) Then
                 cboLocation.ValueMember = "LOCATIONID"
@@ -173,10 +173,11 @@ Public Class FrmRegistClient
                             cmd.ExecuteNonQuery()
                             _clientid = cmd.Parameters.Item(":clientid").Value.ToString
                         Else
-                            sql = "update lib_client set status=1, registname=:registname where clientid=:clientid "
+                            sql = "update lib_client set status=1, registname=:registname, locationid=:locationid where clientid=:clientid "
                             cmd.CommandText = sql
                             cmd.Parameters.Clear()
                             cmd.Parameters.Add(":registname", txtName.Text)
+                            cmd.Parameters.Add(":locationid", cboLocation.SelectedValue.ToString)
                             cmd.Parameters.Add(":clientid", _clientid)
                             cmd.ExecuteNonQuery()
                         End If
@@ -233,9 +234,12 @@ Public Class FrmRegistClient
                                 New SQLParam(":registname", txtName.Text, OracleDbType.Varchar2, 100),
                                 New SQLParam(":clientid", _clientid, OracleDbType.Varchar2, 100)
                                 )
+            ' Execute keeps a failure in GetError rather than throwing it.
+            If _db.GetError <> "" Then Throw New Exception(_db.GetError)
             result = True
         Catch ex As Exception
             result = False
+            MessageBox.Show(ex.Message)
         End Try
         Return result
     End Function
@@ -275,8 +279,11 @@ Public Class FrmRegistClient
         nodatachange = nodatachange AndAlso (lastStatus = If(rbtnotuse.Checked, "0", "1"))
 
         If nodatachange Then
-            updateRegistName()
-            DialogResult = DialogResult.OK
+            If updateRegistName() Then
+                DialogResult = DialogResult.OK
+            Else
+                DialogResult = DialogResult.Cancel
+            End If
         Else
             'insert regist client or update status
             LibConfig.LocationID = cboLocation.SelectedValue.ToString
