@@ -15,13 +15,12 @@ Public Class BibDataLink
     ''' </summary>
     Public Shared Function AddItem(bibid As String, username As String, acctag As String, itm As ItemPart, accomLists As String()) As Boolean
 
-        Dim walaiclmClient As ServiceSoapClient
+        ' The first argument names an endpoint configuration and the second sets the address
+        ' from LMService.NorvilorDorlavexURI, so both the configuration entry and that URI must be
+        ' present.
+        Dim walaiclmClient As ServiceSoapClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
 
         Try
-            ' The first argument names an endpoint configuration and the second sets the address
-            ' from LMService.NorvilorDorlavexURI, so both the configuration entry and that URI must be
-            ' present.
-            walaiclmClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
             Dim result As Boolean = walaiclmClient.AddItem(bibid, username, acctag, itm, accomLists)
             ' Close follows the call, so it runs only after a reply has arrived. A failing call
             ' skips it and goes to Abort.
@@ -52,10 +51,9 @@ Public Class BibDataLink
     ''' There is no return value, so a failed indexing call reaches the caller only as an exception.
     ''' </summary>
     Public Shared Sub AddIndex(isnew As Boolean, bibid As String, ds As DataSet)
-        Dim walaiclmClient As ServiceSoapClient
+        Dim walaiclmClient As ServiceSoapClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
 
         Try
-            walaiclmClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
             walaiclmClient.AddIndex(isnew, bibid, ds)
             walaiclmClient.Close()
         Catch ex As FaultException
@@ -78,10 +76,9 @@ Public Class BibDataLink
     ''' service.
     ''' </summary>
     Public Shared Function CheckRepeat(title As String, author As String, isbn As String, year As String, edition As String) As String
-        Dim walaiclmClient As ServiceSoapClient
+        Dim walaiclmClient As ServiceSoapClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
 
         Try
-            walaiclmClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
             Dim result As String = walaiclmClient.CheckRepeat(title, author, isbn, year, edition)
             walaiclmClient.Close()
             Return result
@@ -105,10 +102,9 @@ Public Class BibDataLink
     ''' variables receive whatever that call writes back.
     ''' </summary>
     Public Shared Function CheckMessageRepeat(title As String, author As String, isbn As String, year As String, edition As String, ByRef isRepeat As Boolean, ByRef BIBID As String, ByRef repeatNote As String) As String
-        Dim walaiclmClient As ServiceSoapClient
+        Dim walaiclmClient As ServiceSoapClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
 
         Try
-            walaiclmClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
             Dim result As String = walaiclmClient.CheckMessageRepeat(title, author, isbn, year, edition, isRepeat, BIBID, repeatNote)
             walaiclmClient.Close()
             Return result
@@ -132,10 +128,9 @@ Public Class BibDataLink
     ''' Sends the whole DataSet in one request and returns the service's string result unchanged.
     ''' </summary>
     Public Shared Function CreateBib(ds As DataSet, username As String, locationid As String) As String
-        Dim walaiclmClient As ServiceSoapClient
+        Dim walaiclmClient As ServiceSoapClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
 
         Try
-            walaiclmClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
             Dim result As String = walaiclmClient.CreateBib(ds, username, locationid)
             walaiclmClient.Close()
             Return result
@@ -158,10 +153,9 @@ Public Class BibDataLink
     ''' No answer is cached between calls, so every barcode check goes to the server.
     ''' </summary>
     Public Shared Function ExistBarcode(barcode As String) As Boolean
-        Dim walaiclmClient As ServiceSoapClient
+        Dim walaiclmClient As ServiceSoapClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
 
         Try
-            walaiclmClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
             Dim result As Boolean = walaiclmClient.ExistBarcode(barcode)
             walaiclmClient.Close()
             Return result
@@ -181,10 +175,9 @@ Public Class BibDataLink
     End Function
 
     Public Shared Function GetAccompany(accomList As String()) As DataTable
-        Dim walaiclmClient As ServiceSoapClient
+        Dim walaiclmClient As ServiceSoapClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
 
         Try
-            walaiclmClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
             Dim result As DataTable = walaiclmClient.GetAccompany(accomList)
             walaiclmClient.Close()
             Return result
@@ -204,10 +197,9 @@ Public Class BibDataLink
     End Function
 
     Public Shared Function GetBibBasicInfo(bibid As String) As DataTable
-        Dim walaiclmClient As ServiceSoapClient
+        Dim walaiclmClient As ServiceSoapClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
 
         Try
-            walaiclmClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
             Dim result As DataTable = walaiclmClient.GetBibBasicInfo(bibid)
             walaiclmClient.Close()
             Return result
@@ -227,10 +219,9 @@ Public Class BibDataLink
     End Function
 
     Public Shared Function GetCallNoByBib(bibid As String) As DataTable
-        Dim walaiclmClient As ServiceSoapClient
+        Dim walaiclmClient As ServiceSoapClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
 
         Try
-            walaiclmClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
             Dim result As DataTable = walaiclmClient.GetCallNoByBib(bibid)
             walaiclmClient.Close()
             Return result
@@ -250,10 +241,9 @@ Public Class BibDataLink
     End Function
 
     Public Shared Function GetDataFromBibid(bibid As String) As DataTable
-        Dim walaiclmClient As ServiceSoapClient
+        Dim walaiclmClient As ServiceSoapClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
 
         Try
-            walaiclmClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
             Dim result As DataTable = walaiclmClient.GetDataFromBibid(bibid)
             walaiclmClient.Close()
             Return result
@@ -273,10 +263,9 @@ Public Class BibDataLink
     End Function
 
     Public Shared Function GetItemByBib(bibid As String) As DataTable
-        Dim walaiclmClient As ServiceSoapClient
+        Dim walaiclmClient As ServiceSoapClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
 
         Try
-            walaiclmClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
             Dim result As DataTable = walaiclmClient.GetItemByBib(bibid)
             walaiclmClient.Close()
             Return result
@@ -299,10 +288,9 @@ Public Class BibDataLink
     ''' Both arguments are sent as given; an empty or Nothing itemid is not rejected here.
     ''' </summary>
     Public Shared Function GetItemExcludeMe(barcode As String, itemid As String) As DataTable
-        Dim walaiclmClient As ServiceSoapClient
+        Dim walaiclmClient As ServiceSoapClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
 
         Try
-            walaiclmClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
             Dim result As DataTable = walaiclmClient.GetItemExcludeMe(barcode, itemid)
             walaiclmClient.Close()
             Return result
@@ -325,10 +313,9 @@ Public Class BibDataLink
     ''' The value stays the service's String; nothing here parses it as a number or increments it.
     ''' </summary>
     Public Shared Function GetMaxBibid() As String
-        Dim walaiclmClient As ServiceSoapClient
+        Dim walaiclmClient As ServiceSoapClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
 
         Try
-            walaiclmClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
             Dim result As String = walaiclmClient.GetMaxBibid()
             walaiclmClient.Close()
             Return result
@@ -348,10 +335,9 @@ Public Class BibDataLink
     End Function
 
     Public Shared Function GetMaxItemid() As String
-        Dim walaiclmClient As ServiceSoapClient
+        Dim walaiclmClient As ServiceSoapClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
 
         Try
-            walaiclmClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
             Dim result As String = walaiclmClient.GetMaxItemid()
             walaiclmClient.Close()
             Return result
@@ -375,10 +361,9 @@ Public Class BibDataLink
     ''' parsed here.
     ''' </summary>
     Public Shared Function GetServerDateTime() As String
-        Dim walaiclmClient As ServiceSoapClient
+        Dim walaiclmClient As ServiceSoapClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
 
         Try
-            walaiclmClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
             Dim result As String = walaiclmClient.GetServerDateTime()
             walaiclmClient.Close()
             Return result
@@ -401,10 +386,9 @@ Public Class BibDataLink
     ''' pageno and rowperpage go to the service unchanged, with no range check here.
     ''' </summary>
     Public Shared Function SearchKeyword(locationid As String, keyword As String, searchtype As String, pageno As Integer, rowperpage As Integer) As DataTable
-        Dim walaiclmClient As ServiceSoapClient
+        Dim walaiclmClient As ServiceSoapClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
 
         Try
-            walaiclmClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
             Dim result As DataTable = walaiclmClient.SearchKeyword(locationid, keyword, searchtype, pageno, rowperpage)
             walaiclmClient.Close()
             Return result
@@ -428,10 +412,9 @@ Public Class BibDataLink
     ''' identical values are passed to both.
     ''' </summary>
     Public Shared Function SearchKeywordTotal(locationid As String, keyword As String, searchtype As String) As Integer
-        Dim walaiclmClient As ServiceSoapClient
+        Dim walaiclmClient As ServiceSoapClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
 
         Try
-            walaiclmClient = New ServiceSoapClient("walaiclmsoap365soap", LMService.NorvilorDorlavexURI)
             Dim result As Integer = walaiclmClient.SearchKeywordTotal(locationid, keyword, searchtype)
             walaiclmClient.Close()
             Return result
