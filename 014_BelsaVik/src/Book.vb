@@ -7,7 +7,7 @@ Imports SolrNet.Attributes
 Public Class Book
     <SolrUniqueKeyAttribute("id")>
     Public Property id As String
-    <SolrUniqueKeyAttribute("type")>
+    <SolrField("type")>
     Public Property type As String
     ''' <summary>
     ''' Single-valued fields use String. Fields that can repeat in a record use ICollection(Of
