@@ -268,7 +268,7 @@ Re:
             ' A token that starts with a digit is glued, with no space, onto the token before it
             ' unless it starts with 1 or 2 plus at least one more digit. "QA 76.73" becomes
             ' "QA76.73", while "2005" stays apart as a year candidate.
-            If Regex.IsMatch(listCallno(i), "^[0-9]") Then
+            If i > 0 AndAlso Regex.IsMatch(listCallno(i), "^[0-9]") Then
                 If Not Regex.IsMatch(listCallno(i), "^[1-2][0-9]{1,3}") Then
                     listCallno(i - 1) += listCallno(i) : listCallno(i) = Nothing
                     GoTo Re
@@ -365,13 +365,13 @@ Re:
 
         Dim strArr() As String
 
-        ' Splits at every change between letters, digits and punctuation. Digit runs pad right
-        ' with zeros and letter runs pad right with spaces to 5. "QA76.73" gives "QA
-        ' 76000.73000".
+        ' Splits at every change between letters, digits and punctuation. Digit runs before any
+        ' dot pad left with zeros, later digit runs pad right with zeros, and letter runs pad
+        ' right with spaces to 5. "QA76.73" gives "QA   00076.73000".
         strArr = Regex.Split(n.Classno, "(?<=[^\p{L}])(?=[\p{L}])|(?<=[^\d])(?=[\d])|(?<=[^\p{P}])(?=[\p{P}])")
         For i = 0 To strArr.Length - 1
             If Regex.IsMatch(strArr(i), "^[\d]+$") Then
-                strArr(i) = strArr(i).PadRight(5, "0"c)
+                strArr(i) = If(Array.IndexOf(strArr, ".", 0, i) < 0, strArr(i).PadLeft(5, "0"c), strArr(i).PadRight(5, "0"c))
 
             ElseIf Regex.IsMatch(strArr(i), "^[\p{L}]+$") Then
                 strArr(i) = strArr(i).PadRight(5, " "c)
