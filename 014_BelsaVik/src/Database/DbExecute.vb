@@ -97,7 +97,7 @@ Namespace Database
         Public Function Execute(ByVal sql As String, ByVal ParamArray params() As SQLParam) As Integer
             Dim result As Integer = 0
 
-            Dim conn_ As OracleConnection
+            Dim conn_ As OracleConnection = Nothing
             Try
                 ' Nothing makes OpenConn create a new Conn, which is why the command below is
                 ' built on Me.Conn.
@@ -134,11 +134,13 @@ Namespace Database
                     End If
                 End If
             Catch ex As OracleException When ex.Message.Contains("ORA-12570")
+                Me.CloseConn(conn_)
                 _error = "ไม่สามารถเชื่อมต่อฐานข้อมูลได้: " & ex.Message
 
                 ' ให้เข้าสู่ระบบการเรียกใหม่ here'
                 If PublicVar.CurConnect.Isshowed = False Then
-                    result = CInt(InvokeDelegate(AddressOf Execute, sql, params))
+                    Dim retried As Object = InvokeDelegate(AddressOf Execute, sql, params)
+                    If TypeOf retried Is Integer Then result = CInt(retried)
                 End If
             Catch ex As Exception
                 _error = ex.Message
@@ -225,7 +227,8 @@ Namespace Database
 
                 ' ให้เข้าสู่ระบบการเรียกใหม่ here'
                 If PublicVar.CurConnect.Isshowed = False Then
-                    result = CType(InvokeIODelegate(AddressOf ExecuteReturn, sql, inParams, outParams), Dictionary(Of String, String))
+                    Dim retried As Object = InvokeIODelegate(AddressOf ExecuteReturn, sql, inParams, outParams)
+                    If TypeOf retried Is Dictionary(Of String, String) Then result = CType(retried, Dictionary(Of String, String))
                 End If
             Catch ex As Exception
                 _error = ex.Message
