@@ -306,10 +306,12 @@ Public Class FormLanguageSwitchSingleton
         End If
 
         If item IsNot Nothing Then
+            Dim oldItems(itemsNumber - 1) As Object
+            list.CopyTo(oldItems, 0)
             list.Clear()
             list.Add(item)
             For j As Integer = 1 To itemsNumber - 1
-                list.Add(resources.GetString(resourceKey & CStr(j), Me.m_cultureInfo))
+                list.Add(Me.GetSafeValue(resources, resourceKey & CStr(j), oldItems(j)))
             Next
         End If
     End Sub
