@@ -43,6 +43,9 @@ Public Class ISBN_ISSN
             isbn9 = Mid(isbn, 4, 9)
             t = isbn9.ToCharArray()
             For i = 0 To t.Length - 1
+                If t(i) < "0"c OrElse t(i) > "9"c Then
+                    Return isbn
+                End If
                 sum1 = sum1 + x * CType(t(i).ToString(), Integer)
                 x = x - 1
             Next
@@ -76,6 +79,9 @@ Public Class ISBN_ISSN
             code = Replace(code, "-", "")
             codeLen = Len(code)
             x = codeLen
+            If codeLen <> 8 And codeLen <> 10 And codeLen <> 13 Then
+                Return False
+            End If
             If codeLen = 13 Then
                 head = Mid(code, 1, 3)
                 If head <> "978" And head <> "979" And head <> "977" Then
