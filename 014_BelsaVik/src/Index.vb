@@ -129,7 +129,7 @@ Public Class Index
 
                                     If s1 <> "" Then
                                         If InStr(s1.Substring(0, 1), "t", CompareMethod.Text) = 1 Then
-                                            s1 = replaceText(_subfield, "0")
+                                            s1 = replaceText(ChrW(31) & s1, "0")
                                             Displaynonnumber = LCase(s1)
                                             Displaynumber = spritNumber(Displaynonnumber)
                                             Displaynonnumber = spritNonNumber(Displaynonnumber)
@@ -482,8 +482,8 @@ Public Class Index
                     If strInput.LastIndexOf(",") = (strInput.Length - 1) And strInput.Length > 0 Then
                         strInput = strInput.Remove(strInput.Length - 1, 1)
                     End If
-                    If strInput.LastIndexOf("--") = (strInput.Length - 1) And strInput.Length > 0 Then
-                        strInput = strInput.Remove(strInput.Length - 1, 1)
+                    If strInput.LastIndexOf("--") = (strInput.Length - 2) And strInput.Length > 1 Then
+                        strInput = strInput.Remove(strInput.Length - 2, 2)
                     End If
                     '******************************
                     If strInput.LastIndexOf(".") = (strInput.Length - 1) And strInput.Length > 0 Then
@@ -692,6 +692,7 @@ Public Class Index
 
         For i = 0 To subfieldCode.Length - 1
             code = subfieldCode.Substring(i, 1)
+            result = ""
 
             Dim spl As New System.Text.RegularExpressions.Regex(ChrW(31))
             For Each s As String In spl.Split(subfield)
@@ -701,6 +702,7 @@ Public Class Index
                     End If
                 End If
             Next
+            subfield = result
         Next
         result = result
         Return result
