@@ -559,11 +559,11 @@ Namespace IndexApp
                                                         shlfstatus = "1"
                                                 End Select
                                                 ' update inv_bookshelfitem
-                                                strSQL = "merge into lib_invitemonshelf using dual on (itemid=:m_itemid) "
-                                                strSQL &= "when matched then update set shelfid=:u_shelfid, status=:u_status "
-                                                strSQL &= "when not matched then insert(itemid, shelfid, status) values(:i_itemid, :i_shelfid, :i_status)"
+                                                Dim strMergeSQL As String = "merge into lib_invitemonshelf using dual on (itemid=:m_itemid) "
+                                                strMergeSQL &= "when matched then update set shelfid=:u_shelfid, status=:u_status "
+                                                strMergeSQL &= "when not matched then insert(itemid, shelfid, status) values(:i_itemid, :i_shelfid, :i_status)"
                                                 With ocm
-                                                    .CommandText = strSQL
+                                                    .CommandText = strMergeSQL
                                                     .Parameters.Clear()
 
                                                     .Parameters.Add(":m_itemid", dr.Item("itemid").ToString)
