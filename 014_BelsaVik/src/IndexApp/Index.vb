@@ -86,7 +86,7 @@ Friend Class Index
                             If idx.tagid = "505" Then
                                 Dim phraseDisplay As String = ""
                                 For Each ky As Object In Regex.Matches(strSubfield, "(?<=\x1F[t])[^\p{C}]+")
-                                    phraseDisplay = replaceText(strSubfield, "0")
+                                    phraseDisplay = replaceText(ky.ToString, "0")
                                     Dim phraseSort As String = LCase(phraseDisplay)
                                     Dim numberSort As String = spritNumber(phraseSort)
                                     phraseSort = spritNonNumber(phraseSort)
@@ -439,13 +439,14 @@ Friend Class Index
         indexID = findIIndexID(tableName, _phrasedisplay)
         If indexID = 0 Then
             indexID = findMaxIIndexID(tableName)
+            If indexID = -1 Then Return
             strSQL = "insert into lib_i" & tableName & "(indexid, numbersort, phrasesort, phrasedisplay, keyword) "
             strSQL += "values(:indexid, :numbersort, :phrasesort, :phrasedisplay, :keyword)"
             db.Execute(strSQL, New SQLParam(":indexid", indexID.ToString, OracleDbType.Varchar2, 100),
                            New SQLParam(":numbersort", _numbersort, OracleDbType.Varchar2, 100),
-                           New SQLParam(":phrasesort", _phrasesort.Replace("'", "''"), OracleDbType.Varchar2, 100),
-                           New SQLParam(":phrasedisplay", _phrasedisplay.Replace("'", "''"), OracleDbType.Varchar2, 100),
-                           New SQLParam(":keyword", _keyword.Replace("'", "''"), OracleDbType.Varchar2, 100))
+                           New SQLParam(":phrasesort", _phrasesort, OracleDbType.Varchar2, 100),
+                           New SQLParam(":phrasedisplay", _phrasedisplay, OracleDbType.Varchar2, 100),
+                           New SQLParam(":keyword", _keyword, OracleDbType.Varchar2, 100))
             _error = db.GetError
             If _error <> "" Then
                 log.Log($"addKeyword({_bibID}) - {_error}")
@@ -472,11 +473,11 @@ Friend Class Index
         Else 'กรณี เคยบันทึกแล้ว แต่เป็น 222 และ ในรอบนี้จะบันทึก 245
             ' A 245 posting replaces an earlier 222 posting of the same heading for this record by
             ' retagging it. The reverse case, a 222 arriving after a 245, leaves the posting as it
-            ' is. The update always targets lib_ptitle, whatever tableName is.
+            ' is. The update targets the posting table of tableName.
             If _tagID = "245" Then
                 If countIPostID222(tableName, indexID, _bibID) > 0 Then 'เดิมเป็น 222
                     'ให้ update ให้เป็น 245
-                    strSQL = "update lib_ptitle set tagid='245' where bibid=:bibid and indexid=:indexid and tagid='222' "
+                    strSQL = "update lib_p" & tableName & " set tagid='245' where bibid=:bibid and indexid=:indexid and tagid='222' "
                     db.Execute(strSQL, New SQLParam(":bibid", _bibID, OracleDbType.Varchar2, 100),
                                    New SQLParam(":indexid", indexID.ToString, OracleDbType.Varchar2, 100))
                     _error = db.GetError
@@ -494,7 +495,6 @@ Friend Class Index
     End Sub
 
     Private Function findIIndexID(ByVal _tableName As String, ByVal _phrasedisplay As String) As Integer
-        _phrasedisplay = Replace(_phrasedisplay, "'", "''")
         ' The lowered parameter against lower(phrasedisplay) makes the lookup case-insensitive. 0
         ' means not found, which cannot clash because ids start at 1.
         strSQL = "select indexid from lib_i" & _tableName & " where lower(phrasedisplay)=:phrasedisplay"
