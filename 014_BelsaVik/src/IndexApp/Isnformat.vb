@@ -22,11 +22,11 @@ Class IsnFormat
     End Function
 
     ''' <summary>
-    ''' Only the length is checked; characters 4 to 12 must be digits or Convert.ToInt32 throws.
+    ''' Only the length and the 978 prefix are checked; characters 4 to 12 must be digits or Convert.ToInt32 throws.
     ''' Example 9780306406157: weighted sum 130, check 2, result 0306406152.
     ''' </summary>
     Friend Shared Function convert13to10(ByRef s As String) As String
-        If s.Length <> 13 Then
+        If s.Length <> 13 OrElse Mid(s, 1, 3) <> "978" Then
             Return s
         End If
         '1) drop its 978 prefix
