@@ -10,7 +10,7 @@ Class Book
     ''' </summary>
     <SolrUniqueKey("id")>
     Public Property id As String
-    <SolrUniqueKey("type")>
+    <SolrField("type")>
     Public Property type As String
     <SolrField("title")>
     Public Property title As String
