@@ -244,13 +244,22 @@ Namespace IndexSolr
         End Function
         ''' <summary>
         ''' Commits with a plain GET to SolrUrl/update?commit=true, reading SolrUrl on every call.
-        ''' The request is built without mySolrWebRequestFactory, so the LocalSettings proxy values
-        ''' are not applied to it.
+        ''' When ProxyUsed is set, the LocalSettings proxy values are applied to it as in
+        ''' mySolrWebRequestFactory.
         ''' </summary>
         Private Sub commitSolr()
             Dim solrurl As String = Parameters.getParam("SolrUrl")
             Dim cmdurl As New Uri(solrurl & "/update?commit=true")
             Dim req = System.Net.WebRequest.Create(cmdurl)
+            If LocalSettings.Default.ProxyUsed = True Then
+                Dim objProxy As New System.Net.WebProxy(LocalSettings.Default.ProxyAddress, LocalSettings.Default.ProxyPort)
+                If LocalSettings.Default.ProxyUsername <> "" And LocalSettings.Default.ProxyPassword <> "" Then
+                    objProxy.Credentials = New System.Net.NetworkCredential(LocalSettings.Default.ProxyUsername, LocalSettings.Default.ProxyPassword)
+                Else
+                    objProxy.UseDefaultCredentials = True
+                End If
+                req.Proxy = objProxy
+            End If
             Dim resp = req.GetResponse()
             resp.Close()
             req = Nothing
