@@ -78,7 +78,7 @@ Public Class DataFieldImpl
 
 
     Public Sub setIndicator1(ByVal ind1 As Char) Implements DataField.setIndicator1
-        If ind1.ToString = "" Then
+        If ind1 = ChrW(0) Then
             Me.ind1 = " "c
         Else
             Me.ind1 = ind1
@@ -86,7 +86,7 @@ Public Class DataFieldImpl
     End Sub
 
     Public Sub setIndicator2(ByVal ind2 As Char) Implements DataField.setIndicator2
-        If ind2.ToString = "" Then
+        If ind2 = ChrW(0) Then
             Me.ind2 = " "c
         Else
             Me.ind2 = ind2
