@@ -162,11 +162,11 @@ Namespace MARC4VB.MARC.impl
         Dim buf As New StringBuilder
         buf.Append("LEADER")
         buf.Append(CType(getLeader(), BelsaVik.MARC4VB.MARC.impl.LeaderImpl).ToString())
-        buf.Append("\n")
+        buf.Append(vbLf)
         Dim list As IList = getVariableFields()
         For Each vf As BelsaVik.MARC4VB.MARC.impl.VariableFieldImpl In list
             buf.Append(vf.toString)
-            buf.Append("\n")
+            buf.Append(vbLf)
         Next vf
         Return buf.ToString
     End Function
