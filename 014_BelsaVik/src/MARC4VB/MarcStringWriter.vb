@@ -35,6 +35,8 @@ Public Class MarcStringWriter
   ''' <param name="record"> Ref VB.MARC.Entity.Record The record to serialize. </param>
   ''' <seealso href="MarcWriter.html#write(ncr.VB.MARC.Entity.Record)">MarcWriter.write</seealso>
   Public Function write(ByVal record As Record) As String 
+    data.Length = 0
+    dir.Length = 0
     ' Start of the current field, counted from the first character of the data area rather than
     ' from the start of the record.
     Dim prevLen As Integer = 0
