@@ -92,12 +92,11 @@ Public Class MarcUtil
                         End If
                     Case "100", "110", "111", "130", "700", "710", "711"
                         ' Only the first author field with subfields fills _author.
-                        If _author = "" Then
-                            For Each sf As Subfield In df.getSubfields
-                                _author += sf.getData
-                                _authoridx += sf.getData
-                            Next
-                        End If
+                        Dim _fillauthor As Boolean = (_author = "")
+                        For Each sf As Subfield In df.getSubfields
+                            If _fillauthor Then _author += sf.getData
+                            _authoridx += sf.getData
+                        Next
                         _authorIndx.Add(_authoridx)
                         _authoridx = ""
                     ' Every title-type field adds one index entry. _title comes only from 245, and
