@@ -7,12 +7,12 @@ Public Class PicParameter
 
         strSQL = "select * from lib_picparameter where parameterid = :parameterid"
         Dim dt As DataTable = db.GetRows(strSQL, New Database.SQLParam(":parameterid", parameterid, OracleDbType.Varchar2, 100))
-        If dt Is Nothing Then
+        If dt Is Nothing OrElse dt.Rows.Count = 0 Then
             MessageBox.Show("ไม่พบข้อมูลพารามิเตอร์รูปภาพ :" & db.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return
         End If
-        ' Only the first row is read, so the query must return at least one; an empty table throws
-        ' at Rows(0).
+        ' Only the first row is read; an empty table is reported above
+        ' before Rows(0) is reached.
         If IsFTP Then
             If dt.Rows(0)("serveraddr").ToString <> "" Then
                 picpath = "ftp://" & dt.Rows(0)("serveraddr").ToString
