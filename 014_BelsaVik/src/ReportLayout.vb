@@ -90,24 +90,39 @@ Public Class ReportLayout
         If template.nDisplay AndAlso template.nShowName Then
             ' The 1x1 bitmap exists only to supply a Graphics for MeasureString. Sizes come back
             ' in pixels and are converted with px2cm.
-            g = Graphics.FromImage(New Bitmap(1, 1))
-            nNameSize = g.MeasureString(template.gLibName, SpineLabel.getFontFromString(template.nLabelFont))
+            Using bmp As New Bitmap(1, 1), fnt As Font = SpineLabel.getFontFromString(template.nLabelFont)
+                g = Graphics.FromImage(bmp)
+                nNameSize = g.MeasureString(template.gLibName, fnt)
+                g.Dispose()
+            End Using
         End If
         If template.bShowName Then
-            g = Graphics.FromImage(New Bitmap(1, 1))
-            bNameSize = g.MeasureString(template.gLibName, SpineLabel.getFontFromString(template.bLabelFont))
+            Using bmp As New Bitmap(1, 1), fnt As Font = SpineLabel.getFontFromString(template.bLabelFont)
+                g = Graphics.FromImage(bmp)
+                bNameSize = g.MeasureString(template.gLibName, fnt)
+                g.Dispose()
+            End Using
         End If
         If template.gShowFooter Then
-            g = Graphics.FromImage(New Bitmap(1, 1))
-            fooSize = g.MeasureString(SampleTest.barcode, New Font("Tahoma", 10))
+            Using bmp As New Bitmap(1, 1), fnt As New Font("Tahoma", 10)
+                g = Graphics.FromImage(bmp)
+                fooSize = g.MeasureString(SampleTest.barcode, fnt)
+                g.Dispose()
+            End Using
         End If
         If template.bShowTitle Then
-            g = Graphics.FromImage(New Bitmap(1, 1))
-            bTitleSize = g.MeasureString(template.gLibName, SpineLabel.getFontFromString(template.bTitleFont))
+            Using bmp As New Bitmap(1, 1), fnt As Font = SpineLabel.getFontFromString(template.bTitleFont)
+                g = Graphics.FromImage(bmp)
+                bTitleSize = g.MeasureString(template.gLibName, fnt)
+                g.Dispose()
+            End Using
         End If
         If template.bShowAccNo Then
-            g = Graphics.FromImage(New Bitmap(1, 1))
-            bAccNoSize = g.MeasureString(template.gLibName, SpineLabel.getFontFromString(template.bTitleFont))
+            Using bmp As New Bitmap(1, 1), fnt As Font = SpineLabel.getFontFromString(template.bTitleFont)
+                g = Graphics.FromImage(bmp)
+                bAccNoSize = g.MeasureString(template.gLibName, fnt)
+                g.Dispose()
+            End Using
         End If
 
         ' Sums the height of the barcode column stack: logo, name, barcode, title and accession
@@ -204,11 +219,11 @@ Public Class ReportLayout
                 Dim bStyle As Xml.XmlNode = xn("Paragraphs")("Paragraph")("TextRuns")("TextRun")("Style")
                 setNodeProperty(xmlDoc, bStyle, "FontFamily", bFont.FontFamily.Name)
                 setNodeProperty(xmlDoc, bStyle, "FontSize", bFont.SizeInPoints & "pt")
-                ' Style is compared for equality. A combined style such as bold italic therefore
-                ' maps weight, style and decoration all to Default.
-                setNodeProperty(xmlDoc, bStyle, "FontWeight", If(bFont.Style = FontStyle.Bold, "Bold", "Default"))
-                setNodeProperty(xmlDoc, bStyle, "FontStyle", If(bFont.Style = FontStyle.Italic, "Italic", "Default"))
-                setNodeProperty(xmlDoc, bStyle, "TextDecoration", If(bFont.Style = FontStyle.Underline, "Underline", "Default"))
+                ' Each style flag is tested on its own, so a combined style such as bold italic
+                ' sets both weight and style.
+                setNodeProperty(xmlDoc, bStyle, "FontWeight", If((bFont.Style And FontStyle.Bold) = FontStyle.Bold, "Bold", "Default"))
+                setNodeProperty(xmlDoc, bStyle, "FontStyle", If((bFont.Style And FontStyle.Italic) = FontStyle.Italic, "Italic", "Default"))
+                setNodeProperty(xmlDoc, bStyle, "TextDecoration", If((bFont.Style And FontStyle.Underline) = FontStyle.Underline, "Underline", "Default"))
                 bFont = Nothing
 
                 setNodeProperty(xmlDoc, xn, "Left", "0cm")
@@ -278,7 +293,7 @@ Public Class ReportLayout
 
                 setNodeProperty(xmlDoc, xn, "Left", "0cm")
                 setNodeProperty(xmlDoc, xn, "Top", If(template.cBarHeight * template.cBarCount < template.cHeight, _
-                                                      template.cBarHeight * template.cBarCount, 0) & "0cm")
+                                                      template.cBarHeight * template.cBarCount, 0) & "cm")
                 setNodeProperty(xmlDoc, xn, "Width", template.cWidth & "cm")
                 setNodeProperty(xmlDoc, xn, "Height", If(template.cBarHeight * template.cBarCount < template.cHeight, _
                                                          template.cHeight - (template.cBarHeight * template.cBarCount), 0) & "cm")
@@ -350,7 +365,7 @@ Public Class ReportLayout
                 ' Centres the spine logo vertically within the label height.
                 setNodeProperty(xmlDoc, xn, "Top", (template.cHeight - template.nLogoHeight) / 2 & "cm")
                 setNodeProperty(xmlDoc, xn, "Width", template.nLogoWidth & "cm")
-                setNodeProperty(xmlDoc, xn, "Height", template.nLogoWidth & "cm")
+                setNodeProperty(xmlDoc, xn, "Height", template.nLogoHeight & "cm")
             ElseIf xn.Attributes("Name").InnerText = "imgNLoc" Then
                 ' Places the name strip at the right of the spine column, shifted left by the
                 ' centring offset. The result is 0 when the strip is as wide as the column.
