@@ -225,6 +225,11 @@ Public Class SolrIndex
             If Not getMarcDict(bibid, isArticle) Then
                 Return False
             End If
+            ' getMarcInfo sets cnfirstsort for this record, and old title rows are removed
+            ' because updateOpacIndex only appends them.
+            If getMarcInfo(bibid, isArticle) Is Nothing OrElse Not removeIDXTitle(bibid) Then
+                Return False
+            End If
             If updateOpacIndex(bibid, mInfo.type, mInfo.mediatype) Then
                 Return True
             End If
@@ -464,6 +469,7 @@ Public Class SolrIndex
         Try
             Dim mInfo As New MarcInfo
             Dim stmp As String = ""
+            cnfirstsort = ""
             mInfo.id = bibid
             If isArticle Then
                 mInfo.mediatype = "9"
@@ -853,6 +859,26 @@ Public Class SolrIndex
 
         m.authlink = (If(book.authlink, New String() {})).ToList
 
+        m.Region = (If(book.region, New String() {})).ToList
+        m.Era = (If(book.era, New String() {})).ToList
+        m.CallNoLC = (If(book.callnolc, New String() {})).ToList
+        m.CallNoDC = (If(book.callnodc, New String() {})).ToList
+        m.CallNoNLM = (If(book.callnonlm, New String() {})).ToList
+
+        m.Illustrations = (If(book.illustrations, New String() {})).ToList
+        m.TargetAudience = (If(book.targetaudience, New String() {})).ToList
+        m.FormofItem = (If(book.formofitem, New String() {})).ToList
+        m.NatureOfContents = (If(book.natureofcontents, New String() {})).ToList
+        m.GovernmentPublication = (If(book.governmentpublication, New String() {})).ToList
+        m.ConferencePublication = (If(book.conferencepublication, New String() {})).ToList
+        m.Festschrift = (If(book.festschrift, New String() {})).ToList
+        m.LiteraryForm = (If(book.literaryform, New String() {})).ToList
+        m.Biography = (If(book.biography, New String() {})).ToList
+
+        m.titlealpha = (If(book.titlealpha, New String() {})).ToList
+        m.authoralpha = (If(book.authoralpha, New String() {})).ToList
+        m.subjectalpha = (If(book.subjectalpha, New String() {})).ToList
+
         Return m
     End Function
 
@@ -987,23 +1013,23 @@ Public Class SolrIndex
             strSQL &= "bibstatusid=:BibStatus where id=:ID"
 
             Dim param As New List(Of SQLParam)
-            param.Add(New SQLParam(":Title", title.Replace("'", "''"), OracleDbType.Varchar2, 100))
-            param.Add(New SQLParam(":Type", type.Replace("'", "''"), OracleDbType.Varchar2, 100))
-            param.Add(New SQLParam(":Author", author.Replace("'", "''"), OracleDbType.Varchar2, 100))
-            param.Add(New SQLParam(":Publisher", publisher.Replace("'", "''"), OracleDbType.Varchar2, 100))
-            param.Add(New SQLParam(":PubYear", pubyear.Replace("'", "''"), OracleDbType.Varchar2, 100))
-            param.Add(New SQLParam(":MediaType", mediatype.Replace("'", "''"), OracleDbType.Varchar2, 100))
+            param.Add(New SQLParam(":Title", title, OracleDbType.Varchar2, 100))
+            param.Add(New SQLParam(":Type", type, OracleDbType.Varchar2, 100))
+            param.Add(New SQLParam(":Author", author, OracleDbType.Varchar2, 100))
+            param.Add(New SQLParam(":Publisher", publisher, OracleDbType.Varchar2, 100))
+            param.Add(New SQLParam(":PubYear", pubyear, OracleDbType.Varchar2, 100))
+            param.Add(New SQLParam(":MediaType", mediatype, OracleDbType.Varchar2, 100))
             ' Language and place drop their spaces, e.g. "th " becomes "th".
             param.Add(New SQLParam(":Lang", lang.Replace(" ", ""), OracleDbType.Varchar2, 100))
             ' This comes from getMarcInfo's call-number scan, not from the 008 year.
-            param.Add(New SQLParam(":CallnoSort", cnfirstsort.Replace("'", "''"), OracleDbType.Varchar2, 100))
+            param.Add(New SQLParam(":CallnoSort", cnfirstsort, OracleDbType.Varchar2, 100))
             param.Add(New SQLParam(":PlacePb", pubplace.Replace(" ", ""), OracleDbType.Varchar2, 100))
-            param.Add(New SQLParam(":DateEnter", dateEnter.Replace("'", "''"), OracleDbType.Varchar2, 100))
+            param.Add(New SQLParam(":DateEnter", dateEnter, OracleDbType.Varchar2, 100))
             If mediatype = "9" AndAlso source.Count > 0 Then
-                param.Add(New SQLParam(":Source", source(0).Replace("'", "''"), OracleDbType.Varchar2, 100))
+                param.Add(New SQLParam(":Source", source(0), OracleDbType.Varchar2, 100))
             End If
-            param.Add(New SQLParam(":BibStatus", bibStatus.Replace("'", "''"), OracleDbType.Varchar2, 100))
-            param.Add(New SQLParam(":ID", bibid.Replace("'", "''"), OracleDbType.Varchar2, 100))
+            param.Add(New SQLParam(":BibStatus", bibStatus, OracleDbType.Varchar2, 100))
+            param.Add(New SQLParam(":ID", bibid, OracleDbType.Varchar2, 100))
             db.Execute(strSQL, param.ToArray)
             Dim err As String = db.GetError
             If err <> "" Then
@@ -1206,9 +1232,11 @@ Public Class SolrIndex
     End Function
 
     Private Function Commit() As Boolean
-        ' The URL comes only from the solrurl parameter and is sent as a plain GET without the
-        ' proxy request factory. The registry override read in ConnectSolr does not apply to it.
-        Dim reqURI As Uri = New Uri(Parameters.getParam("solrurl") & "/update?commit=true")
+        ' The URL is chosen as in ConnectSolr, the registry value first and then the solrurl
+        ' parameter, and is sent as a plain GET without the proxy request factory.
+        Dim url As String = GetSetting("ElveRix", "Solr", "solrurl")
+        If url = "" Then url = Parameters.getParam("solrurl")
+        Dim reqURI As Uri = New Uri(url & "/update?commit=true")
 
         Dim myHttpWebRequest As System.Net.WebRequest
         myHttpWebRequest = System.Net.WebRequest.Create(reqURI)
