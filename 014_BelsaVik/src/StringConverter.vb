@@ -53,8 +53,10 @@ Public Class StringConverter
                 Dim buf(strImage.Length) As Byte
                 Using stream As New MemoryStream((Convert.FromBase64String(strImage)))
                     Dim img As Image = Image.FromStream(stream)
+                    Dim copy As Image = New Bitmap(img)
+                    img.Dispose()
                     stream.Close()
-                    Return img
+                    Return copy
                 End Using
             Else
                 Return Nothing
