@@ -52,8 +52,8 @@ Public Class callNumber
                         strInput = strInput.Remove(strInput.Length - 1, 1)
                     End If
 
-                    If strInput.LastIndexOf("--") = strInput.Length - 1 And strInput.Length > 0 Then
-                        strInput = strInput.Remove(strInput.Length - 1, 1)
+                    If strInput.LastIndexOf("--") = strInput.Length - 2 And strInput.Length > 1 Then
+                        strInput = strInput.Remove(strInput.Length - 2, 2)
                     End If
 
                     ' This is a second pass, so two trailing marks in either order, such as "./",
@@ -340,6 +340,7 @@ Public Class callNumber
                                     If Not IsNumeric(ww.Substring(0, 1)) Then
                                         rows(4) = ww
                                     Else
+                                        rows(5) = ww
                                     End If
 
                                 Case 5
