@@ -63,7 +63,7 @@ Public Class charset
                 charset = "KOI8-R"
 
             Case "Cyrillic (Windows-1521)"
-                charset = "Windows-1521"
+                charset = "Windows-1251"
 
             Case "Greek (ISO-8859-7)"
                 charset = "ISO-8859-7"
@@ -72,7 +72,7 @@ Public Class charset
                 charset = "WIndows-1253"
 
             Case "Hebrew (Wndows-1255)"
-                charset = "Wndows-1255"
+                charset = "Windows-1255"
 
             Case "Hebrew Visual (ISO-8859-8)"
                 charset = "ISO-8859-8"
