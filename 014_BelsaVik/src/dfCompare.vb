@@ -13,19 +13,21 @@ Public Class dfCompare
             Return 0
         End If
 
-        ' Rewrites the field itself, so sorting permanently changes an empty tag to "999".
-        If CType(x, MARC4VB.MARC.impl.DataFieldImpl).getTag() = "" Then
-            CType(x, MARC4VB.MARC.impl.DataFieldImpl).setTag("999")
+        ' An empty tag is compared as "999"; the field itself is not changed.
+        Dim tx As String = CType(x, MARC4VB.MARC.impl.DataFieldImpl).getTag()
+        If tx = "" Then
+            tx = "999"
         End If
 
-        If CType(y, MARC4VB.MARC.impl.DataFieldImpl).getTag() = "" Then
-            CType(y, MARC4VB.MARC.impl.DataFieldImpl).setTag("999")
+        Dim ty As String = CType(y, MARC4VB.MARC.impl.DataFieldImpl).getTag()
+        If ty = "" Then
+            ty = "999"
         End If
 
-        ' Builds each key from the tag plus its three-digit number, e.g. "45" gives "45045". CInt
+        ' Builds each key from the three-digit number plus the tag, e.g. "45" gives "04545". CInt
         ' throws on a tag that is not numeric.
-        Dim sx As String = CType(x, MARC4VB.MARC.impl.DataFieldImpl).getTag() + Format(CInt(CType(x, MARC4VB.MARC.impl.DataFieldImpl).getTag()), "000")
-        Dim sy As String = CType(y, MARC4VB.MARC.impl.DataFieldImpl).getTag() + Format(CInt(CType(y, MARC4VB.MARC.impl.DataFieldImpl).getTag()), "000")
+        Dim sx As String = Format(CInt(tx), "000") + tx
+        Dim sy As String = Format(CInt(ty), "000") + ty
 
         Return sx.CompareTo(sy)
 
