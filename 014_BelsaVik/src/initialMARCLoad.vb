@@ -220,7 +220,7 @@ Public Class initialMARCLoad
             newTagRow.TagID = dr("tagid").ToString
             newTagRow.TagName = dr("tagname").ToString
             newTagRow.Repeatable = (dr("repeatable").ToString = "1")
-            newTagRow.Description = dr("tagname").ToString
+            newTagRow.Description = dr("description").ToString
             dsCat.Tag.AddTagRow(newTagRow)
         Next
         dsCat.Indicator.Rows.Clear()
