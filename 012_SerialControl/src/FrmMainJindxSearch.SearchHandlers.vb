@@ -460,8 +460,8 @@ Partial Public NotInheritable Class FrmMainJindxSearch
 #Region "Search Result"
 
     Private Sub tgvSearch_CellPainting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellPaintingEventArgs) Handles tgvSearch.CellPainting
-        ' Only column 1 of data rows gets a highlight.
-        If e.RowIndex = -1 OrElse e.ColumnIndex <> 1 Then Exit Sub
+        ' Only column 1 of data rows gets a highlight, and only after a basic search.
+        If e.RowIndex = -1 OrElse e.ColumnIndex <> 1 OrElse Not Me.isBasicSearch Then Exit Sub
 
         Try
             ' The highlight follows the basic search's type and key.
