@@ -73,10 +73,11 @@ Partial Public NotInheritable Class FrmMainJindxSearch
                         ' every level is a single digit (0 to 4 here). Collapsing stops at the
                         ' first following row whose level is not deeper than this one.
                         If (row.Cells("Collv").Value.ToString < tgvSearch.Rows(i).Cells("Collv").Value.ToString) Then
-                            ' Under a level-0 row every deeper row is removed. Under deeper
-                            ' levels, index rows are removed and the others are only hidden, so
-                            ' case "e" can show them again.
-                            If row.Cells("Collv").Value.ToString = "0" Then
+                            ' Under a level-0 or holding row every deeper row is removed, as
+                            ' expanding again inserts them anew. Under deeper levels, index rows
+                            ' are removed and the others are only hidden, so case "e" can show
+                            ' them again.
+                            If row.Cells("Collv").Value.ToString = "0" OrElse row.Cells("Collv").Value.ToString = "1" Then
                                 tgvSearch.Rows.RemoveAt(i)
                                 i -= 1
                             Else
