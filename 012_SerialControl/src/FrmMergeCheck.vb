@@ -607,6 +607,7 @@ Public Class FrmMergeCheck
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
+        If CheckValue() = False Then Exit Sub
         SaveData()
         Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
