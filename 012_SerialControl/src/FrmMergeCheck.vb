@@ -293,7 +293,7 @@ Public Class FrmMergeCheck
                 .Columns("ColSch4").Visible = True
                 .Columns("ColSch4").HeaderText = Fc.subSymbol(Fc.SplitSubF(tag853, "l", 2)).Replace("(", "").Replace(")", "")
             End If
-            .Rows.Add("", "", "", "", "", "", "", "", "", "")
+            If .Rows.Count = 0 Then .Rows.Add("", "", "", "", "", "", "", "", "", "")
         End With
 
     End Sub
