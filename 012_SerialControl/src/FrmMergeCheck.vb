@@ -338,6 +338,7 @@ Public Class FrmMergeCheck
         ' source records must use aChk, which keeps the original comma-separated list.
         Dim aChk As String = Chk
         Dim db As New DbExecute
+        Try
         db.OpenConn()
         Comm = New OracleCommand("", db.Conn)
         Comm.BindByName = True
@@ -498,6 +499,10 @@ Public Class FrmMergeCheck
         End If
 
         MessageBox.Show(getMessage("บันทึกการรวมรายการเรียบร้อยแล้ว", "", MessageBoxButtons.OK, MessageBoxIcon.Information))
+        Finally
+            ' Each query's reader is on the connection open at the time; closing it ends both.
+            db.CloseConn()
+        End Try
     End Sub
 
 
