@@ -164,6 +164,18 @@ Public Class SerialJobTests
         checkin.Close()
     End Sub
 
+    ''' <summary>E01 (MCheckin's cancel): an awaited issue ticked on the check-in grid and cancelled is stored as cancelled (41).</summary>
+    <Fact>
+    Public Sub AnAwaitedIssueCancelledOnTheGridIsStoredAsCancelled()
+        Dim checkin = OpenCheckIn("7002", "h00000001")
+        Dim grid = Session.Find(Of TabPage)(checkin, "T3").Controls.OfType(Of SerialControl.MCheckin).Single
+        Dim page = Session.Find(Of DataGridView)(grid, "dtgCheck")
+        page.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ColChk").Value) = "12").Cells("ColCID").Value = True
+        Dim said = Session.Answering("Yes", Sub() Session.Raise(grid, "tsmCancelList_Click", Nothing, EventArgs.Empty))
+        Assert.True("41" = Scalar("select checkstatus from lib_srlcheckin where checkinid=12"), String.Join(" | ", said))
+        checkin.Close()
+    End Sub
+
     ''' <summary>E01 (MCheckin's edit): moving an awaited issue's expected date 10 days with the shift option moves each later issue by 10 days too.</summary>
     <Fact>
     Public Sub ShiftingAnExpectedDateMovesEachLaterIssueByTheSameDays()
