@@ -454,10 +454,10 @@ Public Class VerifyTag
             If s.Trim.Length < 2 Then
                 Return MessageLanguage.getMessage(Me.GetType(), "เขตข้อมูลย่อย {0} ในเขตข้อมูล {1} เป็นค่าว่าง", Mid(s, 1, 1), tag)
             End If
-            ' The count and the lookup below compare codes case-sensitively, unlike the existence
-            ' check above. The error is returned at the first occurrence of the repeated code.
+            ' The count below compares codes case-sensitively; the rule is looked up as in the
+            ' existence check above. The error is returned at the first occurrence of the repeated code.
             If subs.Count(Function(c) Mid(c, 1, 1) = Mid(s, 1, 1)) > 1 Then
-                If _dsData.BibSubfield.Any(Function(r) r.TagID = tag AndAlso r.Subfield = Mid(s, 1, 1) AndAlso Not r.Repeatable) Then
+                If _dsData.BibSubfield.Any(Function(r) r.TagID = tag AndAlso r.Subfield.ToLower = Mid(s, 1, 1).ToLower AndAlso Not r.Repeatable) Then
                     Return MessageLanguage.getMessage(Me.GetType(), "เขตข้อมูลย่อย {0} ในเขตข้อมูล {1} ไม่สามารถซ้ำได้", Mid(s, 1, 1), tag)
                 End If
             End If
