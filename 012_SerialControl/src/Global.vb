@@ -193,7 +193,7 @@ Module SrlGlobalFuction
 
         For Each row As DataGridViewRow In dgv.Rows   '讀出每一行的內容
             '標識號欄假如為空白列就略過
-            If CStr(row.Cells(coltag.Name).Value).Length <> 3 OrElse CStr(row.Cells(coldata.Name).Value).Length = 0 OrElse CStr(row.Cells(coldata.Name).Value).StartsWith(LibConfig.SubfieldCode) AndAlso CStr(row.Cells(coldata.Name).Value).Length < 3 Then
+            If Len(CStr(row.Cells(coltag.Name).Value)) <> 3 OrElse Len(CStr(row.Cells(coldata.Name).Value)) = 0 OrElse CStr(row.Cells(coldata.Name).Value).StartsWith(LibConfig.SubfieldCode) AndAlso CStr(row.Cells(coldata.Name).Value).Length < 3 Then
                 Continue For
             End If
 
@@ -223,7 +223,7 @@ Module SrlGlobalFuction
                         ind1 = Mid(CStr(row.Cells(colind1.Name).Value) + " ", 1, 1)
                         ind2 = Mid(CStr(row.Cells(colind2.Name).Value) + " ", 1, 1)
                         data = Disp2Marc(tag, CStr(row.Cells(coldata.Name).Value), False)
-                        If colauth IsNot Nothing AndAlso CStr(row.Cells(colauth.Name).Value).Trim() <> "" Then
+                        If colauth IsNot Nothing AndAlso Trim(CStr(row.Cells(colauth.Name).Value)) <> "" Then
                             ' A non-empty authority cell is added as subfield 0.
                             data &= Chr(Constants.US) & "0" & CStr(row.Cells(colauth.Name).Value).Trim()
 
@@ -323,7 +323,7 @@ Module SrlGlobalFuction
 
         For Each row As DataGridViewRow In dgv.Rows   '讀出每一行的內容
             '標識號欄假如為空白列就略過
-            If CStr(row.Cells(coltag.Name).Value).Length <> 3 OrElse CStr(row.Cells(coldata.Name).Value).Length = 0 OrElse CStr(row.Cells(coldata.Name).Value).StartsWith(LibConfig.SubfieldCode) AndAlso CStr(row.Cells(coldata.Name).Value).Length < 3 Then
+            If Len(CStr(row.Cells(coltag.Name).Value)) <> 3 OrElse Len(CStr(row.Cells(coldata.Name).Value)) = 0 OrElse CStr(row.Cells(coldata.Name).Value).StartsWith(LibConfig.SubfieldCode) AndAlso CStr(row.Cells(coldata.Name).Value).Length < 3 Then
                 Continue For
             End If
 
@@ -352,7 +352,7 @@ Module SrlGlobalFuction
                         ind1 = Mid(CStr(row.Cells(colind1.Name).Value) + " ", 1, 1).Replace("#", " ")  ' 使用#取代不定義的指示符號,故在此轉換為空白
                         ind2 = Mid(CStr(row.Cells(colind2.Name).Value) + " ", 1, 1).Replace("#", " ") ' 使用#取代不定義的指示符號,故在此轉換為空白
                         data = Disp2Marc(tag, CStr(row.Cells(coldata.Name).Value), False)
-                        If colauth IsNot Nothing AndAlso CStr(row.Cells(colauth.Name).Value).Trim() <> "" Then
+                        If colauth IsNot Nothing AndAlso Trim(CStr(row.Cells(colauth.Name).Value)) <> "" Then
                             data &= Chr(Constants.US) & "0" & CStr(row.Cells(colauth.Name).Value).Trim()
 
                         End If
