@@ -1295,6 +1295,7 @@ Public Class SRLFunction
                 errstr = ex.Message
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "05", formID, idx, "1") & vbCrLf & errstr, _
                                 "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                dataManipulator.CloseConn()
             End Try
         End If
     End Sub
