@@ -1962,6 +1962,7 @@ Public Class SRLFunction
                 If chk_acq = 0 And chk >= bindDelay Then
                     ' check subscript complete and insert subitem in case 25
                     Dim dr_a As DataRow
+                    checkok = ""
                     ' A group is bound only when it has no such rows and at least bindDelay
                     ' checked-in issues follow it in later groups.
                     For Each dr_a In ServDS.Tables("Chk").Select("checkstatus=29 and issuetype in (26,27) and groupbind=" & i)
@@ -1974,11 +1975,13 @@ Public Class SRLFunction
                         If DR.HasRows Then
                             If DR("status").ToString <> "1" And DR("status").ToString <> "6" Then
                                 checkok = "1"
+                                DR.Close()
                                 Exit For
                             End If
                         End If
                         DR.Close()
                     Next
+                    If checkok = "1" Then Continue For
                     If indexingFlag <> "0" Then
                         If linenumber > 0 Then       ' ถ้ายังมี จำนวนรายชื่อดรรชนีไม่เท่ากับ 45 หรือ 56 จะ ไม่เติมหาง
                             ' Exit For ends the whole group loop, so while the index of one group
