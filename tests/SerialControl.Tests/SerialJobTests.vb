@@ -444,6 +444,24 @@ Public Class SerialJobTests
     End Sub
 
     ''' <summary>
+    ''' E08: an item lent twice shows its latest loan in the copy's last-loan boxes.
+    ''' </summary>
+    <Fact>
+    Public Sub ACopyLentTwiceShowsItsLatestLoan()
+        db.Execute("insert into lib_circulation (cirid, itemid, checkoutdate, duedate, returndate, renew) values (9001, 'i00000100', '25670105', '25670119', '25670110', 0)")
+        db.Execute("insert into lib_circulation (cirid, itemid, checkoutdate, duedate, returndate, renew) values (9002, 'i00000100', '25670305', '25670319', '25670312', 1)")
+        Try
+            Dim asm = GetType(SerialControl.FrmMenu).Assembly
+            Dim item = DirectCast(Activator.CreateInstance(asm.GetType(asm.GetName.Name & ".FrmSrlItem")), BelsaVik.ItfSrlItem).getForm("b00000100", "i00000100", "", "", BelsaVik.OpenMode.Edit)
+            Assert.Equal(BelsaVik.Dates.DateTime.to_ShortDate("25670305"), Session.Find(Of TextBox)(item, "txtLastBorrow").Text)
+            Assert.Equal("1", Session.Find(Of TextBox)(item, "txtContinue").Text)
+            item.Close()
+        Finally
+            db.Execute("delete from lib_circulation where cirid in (9001, 9002)")
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' E01: the check-in cards read the row colours set in the colour settings
     ''' (SerialControl\SrlRowColor.xml) and leave them, not writing the defaults over them.
     ''' </summary>
