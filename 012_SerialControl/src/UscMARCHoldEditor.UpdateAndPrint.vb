@@ -25,7 +25,8 @@ Partial Public Class UscMARCHoldEditor
         Dim lineno As Integer = 1
 
         pgbProcess.Value = 1
-        vdid = cmbVendor.SelectedValue.ToString
+        ' With no vendor listed (an acquisition record without a subscription row) the stored vendor is kept.
+        vdid = If(cmbVendor.SelectedValue Is Nothing, New DbExecute().GetResult("select vdid from lib_srlmarcholding where holdingid=:holdingid", New SQLParam(":holdingid", _holdingID)), cmbVendor.SelectedValue.ToString)
         loc = cmbLocation.SelectedValue.ToString
         With New DbExecute
             If Not .OpenConn Then Return
