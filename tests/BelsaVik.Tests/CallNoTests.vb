@@ -16,4 +16,10 @@ Public Class CallNoTests
         ' The index reads an 050 field ($a class, $b cutter) to the same key.
         Assert.Equal(NewCallNoSort.CallNoLC.NormalLC("QA76.73 .J38 2010", False).format, New callNumber().addLCCallNumber(ChrW(31) & "aQA76.73" & ChrW(31) & "b.J38 2010"))
     End Sub
+
+    <Fact>
+    Public Sub TheIndexKeepsTheYearOfADeweyCallNumberWithoutAWorkLetter()
+        ' An 082 field with class, decimal, cutter and year: the year orders the editions.
+        AssertShelfOrder({"823.914 S123 2005", "823.914 S123 2010"}, Function(c) New callNumber().addDCCallNumber(ChrW(31) & "a" & c))
+    End Sub
 End Class
