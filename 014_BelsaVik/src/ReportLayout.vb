@@ -308,9 +308,9 @@ Public Class ReportLayout
                 Dim bStyle As Xml.XmlNode = xn("Paragraphs")("Paragraph")("TextRuns")("TextRun")("Style")
                 setNodeProperty(xmlDoc, bStyle, "FontFamily", bFont.FontFamily.Name)
                 setNodeProperty(xmlDoc, bStyle, "FontSize", bFont.SizeInPoints & "pt")
-                setNodeProperty(xmlDoc, bStyle, "FontWeight", If(bFont.Style = FontStyle.Bold, "Bold", "Default"))
-                setNodeProperty(xmlDoc, bStyle, "FontStyle", If(bFont.Style = FontStyle.Italic, "Italic", "Default"))
-                setNodeProperty(xmlDoc, bStyle, "TextDecoration", If(bFont.Style = FontStyle.Underline, "Underline", "Default"))
+                setNodeProperty(xmlDoc, bStyle, "FontWeight", If((bFont.Style And FontStyle.Bold) = FontStyle.Bold, "Bold", "Default"))
+                setNodeProperty(xmlDoc, bStyle, "FontStyle", If((bFont.Style And FontStyle.Italic) = FontStyle.Italic, "Italic", "Default"))
+                setNodeProperty(xmlDoc, bStyle, "TextDecoration", If((bFont.Style And FontStyle.Underline) = FontStyle.Underline, "Underline", "Default"))
                 bFont = Nothing
 
                 setNodeProperty(xmlDoc, xn, "Left", "0cm")
@@ -325,9 +325,9 @@ Public Class ReportLayout
                 Dim bStyle As Xml.XmlNode = xn("Paragraphs")("Paragraph")("TextRuns")("TextRun")("Style")
                 setNodeProperty(xmlDoc, bStyle, "FontFamily", bFont.FontFamily.Name)
                 setNodeProperty(xmlDoc, bStyle, "FontSize", bFont.SizeInPoints & "pt")
-                setNodeProperty(xmlDoc, bStyle, "FontWeight", If(bFont.Style = FontStyle.Bold, "Bold", "Default"))
-                setNodeProperty(xmlDoc, bStyle, "FontStyle", If(bFont.Style = FontStyle.Italic, "Italic", "Default"))
-                setNodeProperty(xmlDoc, bStyle, "TextDecoration", If(bFont.Style = FontStyle.Underline, "Underline", "Default"))
+                setNodeProperty(xmlDoc, bStyle, "FontWeight", If((bFont.Style And FontStyle.Bold) = FontStyle.Bold, "Bold", "Default"))
+                setNodeProperty(xmlDoc, bStyle, "FontStyle", If((bFont.Style And FontStyle.Italic) = FontStyle.Italic, "Italic", "Default"))
+                setNodeProperty(xmlDoc, bStyle, "TextDecoration", If((bFont.Style And FontStyle.Underline) = FontStyle.Underline, "Underline", "Default"))
                 bFont = Nothing
 
                 setNodeProperty(xmlDoc, xn, "Left", "0cm")
