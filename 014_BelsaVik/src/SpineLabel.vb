@@ -29,11 +29,11 @@ Public Class SpineLabel
         Dim h As Double = 0
         h += SpineLabel.cm2px(template.cHeight)
         If template.gShowFooter = True Then
-            Dim ms As Graphics = Graphics.FromImage(New Bitmap(1, 1))
             ' The footer height is measured from the sample barcode in Tahoma 10, not from each
             ' item's own barcode.
-            Dim mstr As SizeF = ms.MeasureString(SampleTest.barcode, New Font("Tahoma", 10))
-            h += (mstr.Height) + SpineLabel.cm2px(template.gVerSpace)
+            Using bmp As New Bitmap(1, 1), ms As Graphics = Graphics.FromImage(bmp), fnt As New Font("Tahoma", 10)
+                h += ms.MeasureString(SampleTest.barcode, fnt).Height + SpineLabel.cm2px(template.gVerSpace)
+            End Using
         Else
             h += SpineLabel.cm2px(template.gVerSpace)
 
@@ -334,14 +334,16 @@ Public Class SpineLabel
     End Function
 
     Public Shared Function getLocationImage(template As LabelSetting) As Image
-        Dim aGraphics As Graphics = Graphics.FromImage(New Bitmap(1, 1))
-        Dim size1 As SizeF = aGraphics.MeasureString(template.gLibName, SpineLabel.getFontFromString(template.nLabelFont))
+        Dim size1 As SizeF
+        Using bmp As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(bmp), fnt As Font = SpineLabel.getFontFromString(template.nLabelFont)
+            size1 = g.MeasureString(template.gLibName, fnt)
+        End Using
         ' Centres the library name across the call-number height, which becomes the vertical
         ' length after the 270-degree turn. With a height of 3 cm (113.39 px) and text 80 px wide,
         ' x is 16.7; text that is wider starts at 0.
         Dim x As Double = If(size1.Width < SpineLabel.cm2px(template.cHeight), (SpineLabel.cm2px(template.cHeight) - size1.Width) / 2, 0)
         Dim img As New Bitmap(CInt(SpineLabel.cm2px(template.cHeight)), CInt(size1.Height))
-        aGraphics = Graphics.FromImage(img)
+        Dim aGraphics As Graphics = Graphics.FromImage(img)
         aGraphics.Clear(Color.White)
         aGraphics.SmoothingMode = Drawing.Drawing2D.SmoothingMode.AntiAlias
         aGraphics.InterpolationMode = Drawing.Drawing2D.InterpolationMode.HighQualityBicubic
