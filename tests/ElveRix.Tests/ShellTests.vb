@@ -37,6 +37,21 @@ Public Class ShellTests
     End Sub
 
     <Fact>
+    Public Sub S01_WrongPasswordsOfAnotherOfficerDoNotLock()
+        Dim login As New FrmLogin
+        Try
+            Execute("insert into lib_ptofficer (officerid, username, password, lockflag, offgrpid, officerstatus, memberid) values (99, 'clerk', 'x', 0, 1, '1', 1)")
+            Assert.False(Logon(login, "clerk", "wrong"))
+            Assert.False(Logon(login, "clerk", "wrong"))
+            Assert.False(Logon(login, Officer, "wrong"))
+            Assert.Equal("0", Scalar("select lockflag from lib_ptofficer where lower(username)=:p0", Officer))
+        Finally
+            Execute("delete from lib_ptofficer where officerid=99")
+            Execute("update lib_ptofficer set lockflag=0 where lower(username)=:p0", Officer)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub S01_InactiveAccountRefused()
         Dim shown As New List(Of String)
         Try
