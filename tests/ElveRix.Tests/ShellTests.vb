@@ -96,6 +96,26 @@ Public Class ShellTests
     End Sub
 
     <Fact>
+    Public Sub S02_FirstConnectionAddedAfterTheLastWasDeleted()
+        Dim saved As String = IO.File.ReadAllText(ConnectionFile)
+        Try
+            ' What the list writes when its last connection is deleted.
+            IO.File.WriteAllText(ConnectionFile, "<NewDataSet />")
+            ' The login opens with no connection named.
+            Assert.Equal("", Find(Of Label)(New FrmLogin, "lblConnect").Text)
+            Dim add As New FrmAddConn(ConnectionFile)
+            Find(Of TextBox)(add, "txtDB").Text = ShellDatabase.Service
+            Find(Of RadioButton)(add, "rdbHost").Checked = True
+            Find(Of TextBox)(add, "txtHost").Text = "localhost"
+            Answer(Sub() Click(add, "btnSuccess"))
+            Assert.Equal(DialogResult.OK, add.DialogResult)
+            Assert.Equal(ShellDatabase.Service, New FrmConnection().getServiceName)
+        Finally
+            IO.File.WriteAllText(ConnectionFile, saved)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub S02_ConnectionListDrawnOnce_DatabaseNameInView()
         Dim list As New FrmConnection
         Dim grid = Find(Of DataGridView)(list, "dgvConnection")
