@@ -129,9 +129,9 @@ Public Class UscNote
             End If
 
             If sort = SortOrder.Ascending Then
-                listNote = From o In listNote Order By (o("postdate").ToString & o("noteid").ToString) Descending
+                listNote = From o In listNote Order By o("postdate").ToString Descending, CDec(o("noteid")) Descending
             Else
-                listNote = From o In listNote Order By (o("postdate").ToString & o("noteid").ToString) Ascending
+                listNote = From o In listNote Order By o("postdate").ToString Ascending, CDec(o("noteid")) Ascending
             End If
 
             Panel2.Controls.Clear()
