@@ -430,6 +430,31 @@ Public Class ShellTests
     End Sub
 
     <Fact>
+    Public Sub S11_EditedPublicNoteKeepsItsShares()
+        LoginOnline()
+        Dim board As New UscNote
+        board.loadNotes()
+        Find(Of TextBox)(board, "txtNote").Text = "Inventory on Monday"
+        Find(Of RadioButton)(board, "rdbPublic").Checked = True
+        Answer(Sub() Click(board, "rdbPublic"), handler:=Sub(dlg)
+                                                           Click(dlg, "btnInUseAll")
+                                                           Click(dlg, "btnOK")
+                                                       End Sub)
+        Click(board, "btnAdd")
+        Dim id As String = Scalar("select max(noteid) from lib_note where message='Inventory on Monday'")
+        Dim shares As String = Scalar("select count(*) from lib_noteview where noteid=:p0", id)
+        Assert.NotEqual("0", shares)
+
+        ' Only the text changes; the viewer dialog is not opened again.
+        Dim item = Find(Of Panel)(board, "Panel2").Controls.OfType(Of UscNoteItem).Single(Function(n) Find(Of RichTextBox)(n, "rtbNote").Text = "Inventory on Monday")
+        Invoke(item, "lnkEdit_LinkClicked", item, Nothing)
+        Find(Of TextBox)(board, "txtNote").Text = "Inventory on Tuesday"
+        Click(board, "btnAdd")
+        Assert.Equal("Inventory on Tuesday", Scalar("select message from lib_note where noteid=:p0", id))
+        Assert.Equal(shares, Scalar("select count(*) from lib_noteview where noteid=:p0", id))
+    End Sub
+
+    <Fact>
     Public Sub S12_ClosingLogsOut()
         Dim main = OpenMain()
         Dim open As String = "select count(*) from lib_useronline where officerid=:p0 and clientid=:p1 and logoffdate is null"
