@@ -1233,13 +1233,23 @@ Public Class SolrIndex
 
     Private Function Commit() As Boolean
         ' The URL is chosen as in ConnectSolr, the registry value first and then the solrurl
-        ' parameter, and is sent as a plain GET without the proxy request factory.
+        ' parameter, and the GET goes through the LocalSettings proxy when useproxy is set, as
+        ' mySolrWebRequestFactory sends it.
         Dim url As String = GetSetting("ElveRix", "Solr", "solrurl")
         If url = "" Then url = Parameters.getParam("solrurl")
         Dim reqURI As Uri = New Uri(url & "/update?commit=true")
 
         Dim myHttpWebRequest As System.Net.WebRequest
         myHttpWebRequest = System.Net.WebRequest.Create(reqURI)
+        If CType(GetSetting("ElveRix", "Solr", "useproxy", "false"), Boolean) Then
+            Dim proxy As New System.Net.WebProxy(LocalSettings.Default.ProxyAddress, LocalSettings.Default.ProxyPort)
+            If LocalSettings.Default.ProxyUsername <> "" And LocalSettings.Default.ProxyPassword <> "" Then
+                proxy.Credentials = New System.Net.NetworkCredential(LocalSettings.Default.ProxyUsername, LocalSettings.Default.ProxyPassword)
+            Else
+                proxy.UseDefaultCredentials = True
+            End If
+            myHttpWebRequest.Proxy = proxy
+        End If
 
         Try
             Dim myHttpWebResponse As System.Net.WebResponse = myHttpWebRequest.GetResponse()
