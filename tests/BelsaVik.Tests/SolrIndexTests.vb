@@ -42,6 +42,16 @@ Public Class SolrIndexTests
     End Sub
 
     <Fact>
+    Public Sub OpacIndexKeepsTheTitleAsCatalogued()
+        Dim word As String = Guid.NewGuid.ToString("N")
+        Dim bibid As String = TestSupport.AddBib("008|  |200101s2020    th            000 0 tha d", "245|10|$aSolr O'Neill " & word & " /")
+        Dim index As New SolrIndex
+        Assert.True(Quietly(Function() index.CreateIndex(bibid, False)))
+        Dim db As New DbExecute
+        Assert.NotEqual("0", db.GetResult("select count(*) from lib_opacindex where title=:title", New SQLParam(":title", "Solr O'Neill " & word & " /")))
+    End Sub
+
+    <Fact>
     Public Sub IndexServiceIndexesTheRecord()
         Dim word As String = Guid.NewGuid.ToString("N")
         Dim bibid As String = TestSupport.AddBib("008|  |200101s2020    th            000 0 tha d", "245|10|$aSolr " & word & " /")
