@@ -497,8 +497,8 @@ Public Class Index
                     If strInput.LastIndexOf(",") = (strInput.Length - 1) And strInput.Length > 0 Then
                         strInput = strInput.Remove(strInput.Length - 1, 1)
                     End If
-                    If strInput.LastIndexOf("--") = (strInput.Length - 1) And strInput.Length > 0 Then
-                        strInput = strInput.Remove(strInput.Length - 1, 1)
+                    If strInput.LastIndexOf("--") = (strInput.Length - 2) And strInput.Length > 1 Then
+                        strInput = strInput.Remove(strInput.Length - 2, 2)
                     End If
                 Catch ex As Exception
 
@@ -550,8 +550,8 @@ Public Class Index
                     If strInput.LastIndexOf(",") = (strInput.Length - 1) And strInput.Length > 0 Then
                         strInput = strInput.Remove(strInput.Length - 1, 1)
                     End If
-                    If strInput.LastIndexOf("--") = (strInput.Length - 1) And strInput.Length > 0 Then
-                        strInput = strInput.Remove(strInput.Length - 1, 1)
+                    If strInput.LastIndexOf("--") = (strInput.Length - 2) And strInput.Length > 1 Then
+                        strInput = strInput.Remove(strInput.Length - 2, 2)
                     End If
                     '******************************
                     If strInput.LastIndexOf(".") = (strInput.Length - 1) And strInput.Length > 0 Then
@@ -563,8 +563,8 @@ Public Class Index
                     If strInput.LastIndexOf(",") = (strInput.Length - 1) And strInput.Length > 0 Then
                         strInput = strInput.Remove(strInput.Length - 1, 1)
                     End If
-                    If strInput.LastIndexOf("--") = (strInput.Length - 1) And strInput.Length > 0 Then
-                        strInput = strInput.Remove(strInput.Length - 1, 1)
+                    If strInput.LastIndexOf("--") = (strInput.Length - 2) And strInput.Length > 1 Then
+                        strInput = strInput.Remove(strInput.Length - 2, 2)
                     End If
                 Catch ex As Exception
 
@@ -616,8 +616,8 @@ Public Class Index
                     If strInput.LastIndexOf(",") = (strInput.Length - 1) And strInput.Length > 0 Then
                         strInput = strInput.Remove(strInput.Length - 1, 1)
                     End If
-                    If strInput.LastIndexOf("--") = (strInput.Length - 1) And strInput.Length > 0 Then
-                        strInput = strInput.Remove(strInput.Length - 1, 1)
+                    If strInput.LastIndexOf("--") = (strInput.Length - 2) And strInput.Length > 1 Then
+                        strInput = strInput.Remove(strInput.Length - 2, 2)
                     End If
                     '******************************
                     If strInput.LastIndexOf(".") = (strInput.Length - 1) And strInput.Length > 0 Then
@@ -629,8 +629,8 @@ Public Class Index
                     If strInput.LastIndexOf(",") = (strInput.Length - 1) And strInput.Length > 0 Then
                         strInput = strInput.Remove(strInput.Length - 1, 1)
                     End If
-                    If strInput.LastIndexOf("--") = (strInput.Length - 1) And strInput.Length > 0 Then
-                        strInput = strInput.Remove(strInput.Length - 1, 1)
+                    If strInput.LastIndexOf("--") = (strInput.Length - 2) And strInput.Length > 1 Then
+                        strInput = strInput.Remove(strInput.Length - 2, 2)
                     End If
                     '******************************
                     If strInput.LastIndexOf(";") = (strInput.Length - 1) And strInput.Length > 0 Then
