@@ -852,7 +852,7 @@ Public Class Index
             'update tag
             If _tagID Like "245" Then
                 If countIPostID222(_tableName, _indexID, _bibID) > 0 Then
-                    strSQL = "UPDATE LIB_PTITLE SET TAGID ='245' "
+                    strSQL = "UPDATE LIB_P" & _tableName & " SET TAGID ='245' "
                     strSQL &= "WHERE BIBID LIKE '" & Replace(_bibID, "'", "''") & "' AND INDEXID = " & _indexID & " AND TAGID LIKE '222'"
                     dbExecute.Execute(strSQL)
                     _dbError = dbExecute.GetError
