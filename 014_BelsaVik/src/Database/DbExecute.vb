@@ -281,7 +281,8 @@ Namespace Database
 
                 ' ให้เข้าสู่ระบบการเรียกใหม่ here'
                 If PublicVar.CurConnect.Isshowed = False Then
-                    result = CInt(InvokeDelegate(AddressOf ExecuteScalar, sql, params))
+                    Dim retried As Object = InvokeDelegate(AddressOf ExecuteScalar, sql, params)
+                    If TypeOf retried Is Integer Then result = CInt(retried)
                 End If
             Catch ex As Exception
                 _error = ex.Message
@@ -340,7 +341,8 @@ Namespace Database
 
                 ' ให้เข้าสู่ระบบการเรียกใหม่ here'
                 If PublicVar.CurConnect.Isshowed = False Then
-                    result = CStr(InvokeDelegate(AddressOf GetResult, sql, params))
+                    Dim retried As Object = InvokeDelegate(AddressOf GetResult, sql, params)
+                    If TypeOf retried Is String Then result = CStr(retried)
                 End If
             Catch ex As Exception
                 _error = ex.Message
@@ -398,7 +400,7 @@ Namespace Database
 
                 ' ให้เข้าสู่ระบบการเรียกใหม่ here'
                 If PublicVar.CurConnect.Isshowed = False Then
-                    result = CType(InvokeDelegate(AddressOf GetRows, sql, params), DataTable)
+                    result = TryCast(InvokeDelegate(AddressOf GetRows, sql, params), DataTable)
                 End If
             Catch ex As Exception
                 _error = ex.Message
