@@ -500,16 +500,16 @@ Namespace IndexApp
                             .Parameters.Clear()
 
                             .Parameters.Add(":cbibid", bibid)
-                            .Parameters.Add(":utitle", strSortTitle.Replace("'", "''"))
-                            .Parameters.Add(":uauthor", strSortAuthor.Replace("'", "''"))
-                            .Parameters.Add(":uedition", strEdition.Replace("'", "''"))
-                            .Parameters.Add(":upublication", strPubyear.Replace("'", "''"))
+                            .Parameters.Add(":utitle", strSortTitle)
+                            .Parameters.Add(":uauthor", strSortAuthor)
+                            .Parameters.Add(":uedition", strEdition)
+                            .Parameters.Add(":upublication", strPubyear)
 
                             .Parameters.Add(":ibibid", bibid)
-                            .Parameters.Add(":ititle", strSortTitle.Replace("'", "''"))
-                            .Parameters.Add(":iauthor", strSortAuthor.Replace("'", "''"))
-                            .Parameters.Add(":iedition", strEdition.Replace("'", "''"))
-                            .Parameters.Add(":ipublication", strPubyear.Replace("'", "''"))
+                            .Parameters.Add(":ititle", strSortTitle)
+                            .Parameters.Add(":iauthor", strSortAuthor)
+                            .Parameters.Add(":iedition", strEdition)
+                            .Parameters.Add(":ipublication", strPubyear)
                             .ExecuteNonQuery()
                         End With
 
