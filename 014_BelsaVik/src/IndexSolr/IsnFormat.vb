@@ -25,13 +25,13 @@ Friend Class IsnFormat
     End Function
 
     ''' <summary>
-    ''' Drops the three-digit prefix and the old check digit, then weights the nine remaining digits
+    ''' Drops the 978 prefix and the old check digit, then weights the nine remaining digits
     ''' from 10 down to 2. Example: 9780306406157 gives sum 130, and 130 mod 11 = 9, so the check
     ''' digit is 2 and the result is 0306406152. A check digit of 10 is written as "X". Any other
-    ''' length is returned unchanged.
+    ''' length or prefix is returned unchanged.
     ''' </summary>
     Friend Shared Function convert13to10(ByRef s As String) As String
-        If s.Length <> 13 Then Return s
+        If s.Length <> 13 OrElse Mid(s, 1, 3) <> "978" Then Return s
 
         Dim result As String = Mid(s, 4, 9)
         Dim sum As Integer = 0, checkdigit As Integer
