@@ -401,8 +401,10 @@ Public Class SpineLabel
                 Dim bytImage1 As Byte() = New Byte(strImage.Length) {}
                 Using ms As New System.IO.MemoryStream(Convert.FromBase64String(strImage))
                     Dim img As Image = Image.FromStream(ms)
+                    Dim copy As Image = New Bitmap(img)
+                    img.Dispose()
                     ms.Close()
-                    Return img
+                    Return copy
                 End Using
             Else
                 Return Nothing
