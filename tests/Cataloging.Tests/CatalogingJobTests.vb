@@ -177,6 +177,12 @@ Public Class CatalogingJobTests
         editor.Close()
     End Sub
     <Fact>
+    Public Sub C03_TitleWithAnApostropheIsIndexedAsWritten()
+        Dim title As String = "Charlotte's web " & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim bibid As String = NewRecord(title)
+        Assert.Equal("1", Scalar("select count(*) from lib_ptitle p, lib_ititle i where p.indexid=i.indexid and p.bibid=:b and i.phrasedisplay like :t", New SQLParam(":b", bibid), New SQLParam(":t", title & "%")))
+    End Sub
+    <Fact>
     Public Sub C03_EditorLoadsWholeRecordsAndRefusesATitleWithoutText()
         ' A seeded book, stored as the catalogue keeps it
         Dim editor = CType(New Cataloging.FrmMarcEditor(BelsaVik.RecordSource.Catalog).getForm("6002", BelsaVik.OpenBibMode.Edit), Form)
