@@ -555,9 +555,8 @@ Public Class FrmCirRequestedWaitingtransit : Inherits BelsaVik._inheritForm : Im
             ' row.
             cbodatatype.ComboBox.SelectedIndex = 0
             For Each dr As DataGridViewRow In dgvRequestforLoan.Rows
-                ' The search is a case-insensitive substring match through Like. Characters such
-                ' as ?, # and [ in the search text act as patterns.
-                dr.Visible = If(LCase(dr.Cells("colRLoanBarcode").Value) Like "*" & LCase(tstfindbarcode.Text.Trim) & "*", True, False)
+                ' The search is a case-insensitive substring match.
+                dr.Visible = LCase(dr.Cells("colRLoanBarcode").Value).Contains(LCase(tstfindbarcode.Text.Trim))
             Next
         End If
     End Sub

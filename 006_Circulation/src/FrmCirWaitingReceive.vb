@@ -473,8 +473,7 @@ Public Class FrmCirWaitingReceive
             If e.KeyCode = Keys.Enter Then
                 For Each row As DataGridViewRow In dgvWaitingReceive.Rows
                     ' The match ignores case and finds the text anywhere in the barcode.
-                    ' Characters such as ? # [ typed into the box act as Like pattern characters.
-                    row.Visible = LCase(row.Cells("colwrbarcode").Value.ToString) Like "*" & LCase(tstfindbarcode.Text.Trim) & "*"
+                    row.Visible = LCase(row.Cells("colwrbarcode").Value.ToString).Contains(LCase(tstfindbarcode.Text.Trim))
                 Next
             End If
         Else
