@@ -325,13 +325,13 @@ Public Class SRLIndex
                     If strInput.LastIndexOf(".") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
                     If strInput.LastIndexOf("/") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
                     If strInput.LastIndexOf(",") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
-                    If strInput.LastIndexOf("--") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
+                    If strInput.LastIndexOf("--") = strInput.Length - 2 And strInput.Length > 1 Then strInput = strInput.Remove(strInput.Length - 2, 2)
 
 
                     If strInput.LastIndexOf(".") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
                     If strInput.LastIndexOf("/") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
                     If strInput.LastIndexOf(",") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
-                    If strInput.LastIndexOf("--") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
+                    If strInput.LastIndexOf("--") = strInput.Length - 2 And strInput.Length > 1 Then strInput = strInput.Remove(strInput.Length - 2, 2)
                 Catch ex As Exception
                 End Try
                 strInput = Replace(strInput, "  ", " ")
@@ -371,7 +371,7 @@ Public Class SRLIndex
                     If strInput.LastIndexOf(".") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
                     If strInput.LastIndexOf("/") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
                     If strInput.LastIndexOf(",") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
-                    If strInput.LastIndexOf("--") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
+                    If strInput.LastIndexOf("--") = strInput.Length - 2 And strInput.Length > 1 Then strInput = strInput.Remove(strInput.Length - 2, 2)
                 Catch ex As Exception
                 End Try
                 strInput = Replace(strInput, "  ", " ")
@@ -407,11 +407,11 @@ Public Class SRLIndex
                     If strInput.LastIndexOf(".") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
                     If strInput.LastIndexOf("/") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
                     If strInput.LastIndexOf(",") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
-                    If strInput.LastIndexOf("--") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
+                    If strInput.LastIndexOf("--") = strInput.Length - 2 And strInput.Length > 1 Then strInput = strInput.Remove(strInput.Length - 2, 2)
                     If strInput.LastIndexOf(".") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
                     If strInput.LastIndexOf("/") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
                     If strInput.LastIndexOf(",") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
-                    If strInput.LastIndexOf("--") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
+                    If strInput.LastIndexOf("--") = strInput.Length - 2 And strInput.Length > 1 Then strInput = strInput.Remove(strInput.Length - 2, 2)
                     If strInput.LastIndexOf(";") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
                     If strInput.LastIndexOf(":") = strInput.Length - 1 And strInput.Length > 0 Then strInput = strInput.Remove(strInput.Length - 1, 1)
 
