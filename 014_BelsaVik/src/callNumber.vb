@@ -70,8 +70,8 @@ Public Class callNumber
                         strInput = strInput.Remove(strInput.Length - 1, 1)
                     End If
 
-                    If strInput.LastIndexOf("--") = strInput.Length - 1 And strInput.Length > 0 Then
-                        strInput = strInput.Remove(strInput.Length - 1, 1)
+                    If strInput.LastIndexOf("--") = strInput.Length - 2 And strInput.Length > 1 Then
+                        strInput = strInput.Remove(strInput.Length - 2, 2)
                     End If
 
 
