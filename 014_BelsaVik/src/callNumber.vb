@@ -605,20 +605,21 @@ Public Class cfCompare
             Return 0
         End If
 
-        ' Empty tags are rewritten to "999" on the field itself. They stay changed after the sort
-        ' and sort last among three-digit tags.
-        If CType(x, ControlFieldImpl).getTag = "" Then
-            CType(x, ControlFieldImpl).setTag("999")
+        ' An empty tag is compared as "999"; the field itself is not changed.
+        Dim tx As String = CType(x, ControlFieldImpl).getTag
+        If tx = "" Then
+            tx = "999"
         End If
 
-        If CType(y, ControlFieldImpl).getTag = "" Then
-            CType(y, ControlFieldImpl).setTag("999")
+        Dim ty As String = CType(y, ControlFieldImpl).getTag
+        If ty = "" Then
+            ty = "999"
         End If
 
-        ' The key is the tag followed by its three-digit form, e.g. "005" gives "005005". A
+        ' The key is the three-digit form followed by the tag, e.g. "5" gives "0055". A
         ' non-numeric tag makes CInt throw out of the comparison.
-        cf1 = CType(x, ControlFieldImpl).getTag & Format(CInt(CType(x, ControlFieldImpl).getTag), "000")
-        cf2 = CType(y, ControlFieldImpl).getTag & Format(CInt(CType(y, ControlFieldImpl).getTag), "000")
+        cf1 = Format(CInt(tx), "000") & tx
+        cf2 = Format(CInt(ty), "000") & ty
         Return (cf1).CompareTo(cf2)
     End Function
 
