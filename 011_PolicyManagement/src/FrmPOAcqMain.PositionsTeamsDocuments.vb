@@ -146,7 +146,6 @@ Partial Public Class FrmPOAcqMain
             If dt.Rows.Count > 0 Then
                 dt.Columns.Add("default", GetType(String))
                 dt.Columns.Add("status", GetType(String))
-                dgvExaimeTeam.Rows.Clear()
                 With dt
                     Dim n As Integer = .Rows.Count - 1
                     For i As Integer = 0 To n
@@ -209,7 +208,6 @@ Partial Public Class FrmPOAcqMain
         dgvExamineInTeam.Rows.Clear()
         If dt.Rows.Count > 0 Then
             With dt
-                dgvExamineInTeam.Rows.Clear()
                 Dim n As Integer = .Rows.Count - 1
                 For i As Integer = 0 To n
                     ' The name cell is replaced with whatever GetUserNameByMemberid returns for
