@@ -324,7 +324,7 @@ Partial Public Class FrmPOCirRD
                 GetNDDPOINT()
                 ' Single quotes are doubled so that a name such as O'Neil stays a valid filter
                 ' expression.
-                Dim rowFilter As String = String.Format("POINTNAME LIKE '%{0}%'", System.Text.RegularExpressions.Regex.Replace(tbxPsearch.Text, "[\[\]*%]", "[$0]").Replace("'", "''"))
+                Dim rowFilter As String = String.Format("POINTNAME LIKE '%{0}%'", escapeLike(tbxPsearch.Text))
                 Dim sort As String = "POINTNAME ASC"
                 Dim dv As DataView = New DataView(NDDPOINT, rowFilter, sort, DataViewRowState.CurrentRows)
                 NDDPOINT = Nothing

@@ -59,7 +59,7 @@ Partial Public Class FrmPOCirRD
             ' Single quotes are doubled so the search text stays one literal inside the DataView
             ' filter, e.g. O'Neil becomes 'O''Neil'. The % on both sides matches the text anywhere
             ' in POINTNAME.
-            Dim selectStr As String = String.Format("POINTNAME LIKE '%{0}%'", System.Text.RegularExpressions.Regex.Replace(tbxLPSearch.Text, "[\[\]*%]", "[$0]").Replace("'", "''"))
+            Dim selectStr As String = String.Format("POINTNAME LIKE '%{0}%'", escapeLike(tbxLPSearch.Text))
             Dim sort As String = "POINTNAME ASC"
             Dim xDV As New DataView(NDDPOINTLINK, selectStr, sort, DataViewRowState.CurrentRows)
             ' NDDPOINTLINK is replaced by the filtered, name-sorted copy, so only matches are

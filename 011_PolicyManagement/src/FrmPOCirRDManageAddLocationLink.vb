@@ -89,7 +89,7 @@ Public Class FrmPOCirRDManageAddLocationLink
                 ' Wraps [, ], * and % in brackets and doubles single quotes so typed text matches
                 ' literally in a DataView LIKE filter, e.g. "50%" becomes "50[%]" and "O'Neil"
                 ' becomes "O''Neil".
-                Dim searchText As String = System.Text.RegularExpressions.Regex.Replace(tbxPLSearch.Text, "[\[\]*%]", "[$0]").Replace("'", "''")
+                Dim searchText As String = escapeLike(tbxPLSearch.Text)
                 Dim rowfilter As String = String.Format("POINTNAME LIKE '%{0}%'", searchText)
                 Dim sorted As String = "POINTNAME ASC"
                 Dim findRows As New DataView(DtORG, rowfilter, sorted, DataViewRowState.CurrentRows)

@@ -127,7 +127,7 @@ Public Class FrmPOOfficer
                 ' Doubling single quotes keeps a quote in the text from ending the Select
                 ' expression, and [, ], * and % are bracketed to match as typed, e.g. "50%"
                 ' becomes "50[%]". With CaseSensitive off, LIKE matches regardless of case.
-                drs = dtofficerGroup.Select("OFFGRPNAME like ('%" & System.Text.RegularExpressions.Regex.Replace(txtsearchOfficerGroup.Text, "[\[\]*%]", "[$0]").Replace("'", "''") & "%')")
+                drs = dtofficerGroup.Select("OFFGRPNAME like ('%" & escapeLike(txtsearchOfficerGroup.Text) & "%')")
                 If drs.Length > 0 Then
                     For Each rd As DataRow In drs
                         ' The search path leaves the count column empty, while load_OfficerGroup
@@ -277,7 +277,7 @@ Public Class FrmPOOfficer
                 dtofficer.CaseSensitive = False
                 ' Only USERNAME is searched, against the cached dtofficer from the last
                 ' load_Officer call. If a group row was clicked, that is the group's list.
-                drs = dtofficer.Select("USERNAME like ('%" & System.Text.RegularExpressions.Regex.Replace(txtsearchUsername.Text, "[\[\]*%]", "[$0]").Replace("'", "''") & "%')")
+                drs = dtofficer.Select("USERNAME like ('%" & escapeLike(txtsearchUsername.Text) & "%')")
                 If drs.Length > 0 Then
 
                     For Each rd As DataRow In drs

@@ -18,6 +18,14 @@ Module POMod
     End Function
 
     ''' <summary>
+    ''' Makes typed text match as typed inside a DataTable LIKE filter: [, ], * and % are
+    ''' bracketed and single quotes doubled, e.g. "50%" becomes 50[%] and O'Neil becomes O''Neil.
+    ''' </summary>
+    Public Function escapeLike(ByVal str As String) As String
+        Return System.Text.RegularExpressions.Regex.Replace(str, "[\[\]*%]", "[$0]").Replace("'", "''")
+    End Function
+
+    ''' <summary>
     ''' Flag 1 makes the loaded layout active.
     ''' </summary>
     Declare Function LoadKeyboardLayout Lib "user32" Alias "LoadKeyboardLayoutA" (ByVal pwszKLID As String, ByVal flags As Integer) As Integer
