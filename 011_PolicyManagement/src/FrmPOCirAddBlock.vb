@@ -251,8 +251,7 @@ Public Class FrmPOCirAddBlock
     ''' single row changes.
     ''' </summary>
     Private Sub dgvLocation_Click(sender As Object, e As EventArgs) Handles dgvLocation.Click
-        Dim pt As System.Drawing.Point = dgvLocation.PointToClient(Control.MousePosition)
-        If dgvLocation.RowCount > 0 AndAlso dgvLocation.HitTest(pt.X, pt.Y).RowIndex >= 0 Then
+        If dgvLocation.RowCount > 0 AndAlso isMouseOnRow(dgvLocation) Then
             If CBool(dgvLocation.CurrentRow.Cells("ColCheck1").Value) Then
                 dgvLocation.CurrentRow.Cells("ColCheck1").Value = False
             Else
@@ -262,8 +261,7 @@ Public Class FrmPOCirAddBlock
     End Sub
 
     Private Sub dgvPatrontype_Click(sender As Object, e As EventArgs) Handles dgvPatrontype.Click
-        Dim pt As System.Drawing.Point = dgvPatrontype.PointToClient(Control.MousePosition)
-        If dgvPatrontype.RowCount > 0 AndAlso dgvPatrontype.HitTest(pt.X, pt.Y).RowIndex >= 0 Then
+        If dgvPatrontype.RowCount > 0 AndAlso isMouseOnRow(dgvPatrontype) Then
             If CBool(dgvPatrontype.CurrentRow.Cells("ColCheck2").Value) Then
                 dgvPatrontype.CurrentRow.Cells("ColCheck2").Value = False
             Else
@@ -273,8 +271,7 @@ Public Class FrmPOCirAddBlock
     End Sub
 
     Private Sub dgvBlockcode_Click(sender As Object, e As EventArgs) Handles dgvBlockcode.Click
-        Dim pt As System.Drawing.Point = dgvBlockcode.PointToClient(Control.MousePosition)
-        If dgvBlockcode.RowCount > 0 AndAlso dgvBlockcode.HitTest(pt.X, pt.Y).RowIndex >= 0 Then
+        If dgvBlockcode.RowCount > 0 AndAlso isMouseOnRow(dgvBlockcode) Then
             If CBool(dgvBlockcode.CurrentRow.Cells("ColCheck3").Value) Then
                 dgvBlockcode.CurrentRow.Cells("ColCheck3").Value = False
             Else

@@ -123,8 +123,7 @@ Public Class FrmPOCirAddItemclassFineType
     ''' reads both the loaded "False" string and Nothing as False.
     ''' </summary>
     Private Sub dgvLocation_Click(sender As Object, e As System.EventArgs) Handles dgvLocation.Click
-        Dim pt As System.Drawing.Point = dgvLocation.PointToClient(Control.MousePosition)
-        If dgvLocation.RowCount > 0 AndAlso dgvLocation.HitTest(pt.X, pt.Y).RowIndex >= 0 Then
+        If dgvLocation.RowCount > 0 AndAlso isMouseOnRow(dgvLocation) Then
 
             If CBool(dgvLocation.CurrentRow.Cells("ColCheck1").Value) Then
 
@@ -239,8 +238,7 @@ Public Class FrmPOCirAddItemclassFineType
     ''' Uses the same toggle as dgvLocation_Click, on the ColCheck3 cell.
     ''' </summary>
     Private Sub dgvItemclass_Click(sender As Object, e As System.EventArgs) Handles dgvItemclass.Click
-        Dim pt As System.Drawing.Point = dgvItemclass.PointToClient(Control.MousePosition)
-        If dgvItemclass.RowCount > 0 AndAlso dgvItemclass.HitTest(pt.X, pt.Y).RowIndex >= 0 Then
+        If dgvItemclass.RowCount > 0 AndAlso isMouseOnRow(dgvItemclass) Then
 
             If CBool(dgvItemclass.CurrentRow.Cells("ColCheck3").Value) Then
 

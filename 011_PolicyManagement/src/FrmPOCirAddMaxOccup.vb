@@ -299,8 +299,7 @@ Public Class FrmPOCirAddMaxOccup
     ''' toggle applies to the current row.
     ''' </summary>
     Private Sub dgvLocation_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvLocation.Click
-        Dim pt As System.Drawing.Point = dgvLocation.PointToClient(Control.MousePosition)
-        If dgvLocation.RowCount > 0 AndAlso dgvLocation.HitTest(pt.X, pt.Y).RowIndex >= 0 Then
+        If dgvLocation.RowCount > 0 AndAlso isMouseOnRow(dgvLocation) Then
             If dgvLocation.CurrentRow.Cells("ColCheck1").Value Then
                 dgvLocation.CurrentRow.Cells("ColCheck1").Value = False
             Else
@@ -314,8 +313,7 @@ Public Class FrmPOCirAddMaxOccup
     ''' This is the same click-to-toggle behaviour for member types.
     ''' </summary>
     Private Sub dgvPatrontype_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvPatrontype.Click
-        Dim pt As System.Drawing.Point = dgvPatrontype.PointToClient(Control.MousePosition)
-        If dgvPatrontype.RowCount > 0 AndAlso dgvPatrontype.HitTest(pt.X, pt.Y).RowIndex >= 0 Then
+        If dgvPatrontype.RowCount > 0 AndAlso isMouseOnRow(dgvPatrontype) Then
             If dgvPatrontype.CurrentRow.Cells("ColCheck2").Value Then
                 dgvPatrontype.CurrentRow.Cells("ColCheck2").Value = False
             Else
@@ -329,8 +327,7 @@ Public Class FrmPOCirAddMaxOccup
     ''' This is the same click-to-toggle behaviour for item classes.
     ''' </summary>
     Private Sub dgvItemclass_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvItemclass.Click
-        Dim pt As System.Drawing.Point = dgvItemclass.PointToClient(Control.MousePosition)
-        If dgvItemclass.RowCount > 0 AndAlso dgvItemclass.HitTest(pt.X, pt.Y).RowIndex >= 0 Then
+        If dgvItemclass.RowCount > 0 AndAlso isMouseOnRow(dgvItemclass) Then
             If dgvItemclass.CurrentRow.Cells("ColCheck3").Value Then
                 dgvItemclass.CurrentRow.Cells("ColCheck3").Value = False
             Else

@@ -135,8 +135,7 @@ Public Class FrmPOCirAddPatron
     ''' tick here. An unset cell reads as False and becomes True.
     ''' </summary>
     Private Sub dgvLocation_Click(sender As Object, e As EventArgs) Handles dgvLocation.Click
-        Dim pt As System.Drawing.Point = Me.dgvLocation.PointToClient(Control.MousePosition)
-        If Me.dgvLocation.RowCount > 0 AndAlso Me.dgvLocation.HitTest(pt.X, pt.Y).RowIndex >= 0 Then
+        If Me.dgvLocation.RowCount > 0 AndAlso isMouseOnRow(Me.dgvLocation) Then
             If CBool(Me.dgvLocation.CurrentRow.Cells("ColCheck1").Value) = True Then
                 Me.dgvLocation.CurrentRow.Cells("ColCheck1").Value = False
             Else
@@ -223,8 +222,7 @@ Public Class FrmPOCirAddPatron
     End Sub
 
     Private Sub dgvPatrontype_Click(sender As Object, e As EventArgs) Handles dgvPatrontype.Click
-        Dim pt As System.Drawing.Point = Me.dgvPatrontype.PointToClient(Control.MousePosition)
-        If Me.dgvPatrontype.RowCount > 0 AndAlso Me.dgvPatrontype.HitTest(pt.X, pt.Y).RowIndex >= 0 Then
+        If Me.dgvPatrontype.RowCount > 0 AndAlso isMouseOnRow(Me.dgvPatrontype) Then
             If CBool(Me.dgvPatrontype.CurrentRow.Cells("ColCheck2").Value) = True Then
                 Me.dgvPatrontype.CurrentRow.Cells("ColCheck2").Value = False
             Else

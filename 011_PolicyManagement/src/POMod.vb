@@ -26,6 +26,15 @@ Module POMod
     End Function
 
     ''' <summary>
+    ''' True when the mouse is over a data row of the grid, so a click on the header or on the
+    ''' empty area below the rows does not count as a click on the current row.
+    ''' </summary>
+    Public Function isMouseOnRow(ByVal dgv As System.Windows.Forms.DataGridView) As Boolean
+        Dim pt As System.Drawing.Point = dgv.PointToClient(System.Windows.Forms.Control.MousePosition)
+        Return dgv.HitTest(pt.X, pt.Y).RowIndex >= 0
+    End Function
+
+    ''' <summary>
     ''' Flag 1 makes the loaded layout active.
     ''' </summary>
     Declare Function LoadKeyboardLayout Lib "user32" Alias "LoadKeyboardLayoutA" (ByVal pwszKLID As String, ByVal flags As Integer) As Integer

@@ -289,8 +289,7 @@ Public Class FrmPOCirAddMaxOccupGroup
     ''' flips the current row's tick instead.
     ''' </summary>
     Private Sub dgvLocation_Click(sender As Object, e As System.EventArgs) Handles dgvLocation.Click
-        Dim pt As System.Drawing.Point = dgvLocation.PointToClient(Control.MousePosition)
-        If dgvLocation.RowCount > 0 AndAlso dgvLocation.HitTest(pt.X, pt.Y).RowIndex >= 0 Then
+        If dgvLocation.RowCount > 0 AndAlso isMouseOnRow(dgvLocation) Then
             ' CBool turns the "False" string the Load_ methods store, and an unset cell, into
             ' False. So the first click on any row ticks it.
             If CBool(dgvLocation.CurrentRow.Cells("ColCheck1").Value) Then
@@ -301,8 +300,7 @@ Public Class FrmPOCirAddMaxOccupGroup
         End If
     End Sub
     Private Sub dgvPatrontype_Click(sender As Object, e As System.EventArgs) Handles dgvPatrontype.Click
-        Dim pt As System.Drawing.Point = dgvPatrontype.PointToClient(Control.MousePosition)
-        If dgvPatrontype.RowCount > 0 AndAlso dgvPatrontype.HitTest(pt.X, pt.Y).RowIndex >= 0 Then
+        If dgvPatrontype.RowCount > 0 AndAlso isMouseOnRow(dgvPatrontype) Then
             If CBool(dgvPatrontype.CurrentRow.Cells("ColCheck2").Value) Then
                 dgvPatrontype.CurrentRow.Cells("ColCheck2").Value = False
             Else
@@ -311,8 +309,7 @@ Public Class FrmPOCirAddMaxOccupGroup
         End If
     End Sub
     Private Sub dgvItemclass_Click(sender As Object, e As System.EventArgs) Handles dgvItemclass.Click
-        Dim pt As System.Drawing.Point = dgvItemclass.PointToClient(Control.MousePosition)
-        If dgvItemclass.RowCount > 0 AndAlso dgvItemclass.HitTest(pt.X, pt.Y).RowIndex >= 0 Then
+        If dgvItemclass.RowCount > 0 AndAlso isMouseOnRow(dgvItemclass) Then
             If CBool(dgvItemclass.CurrentRow.Cells("ColCheck3").Value) Then
                 dgvItemclass.CurrentRow.Cells("ColCheck3").Value = False
             Else
