@@ -118,6 +118,8 @@ Public Class UcPOCirPatron
     ''' radioButton Location
     ''' </summary>
     Private Sub rdb12_MouseCaptureChanged(sender As Object, e As System.EventArgs) Handles rdb12.CheckedChanged
+        ' The two buttons share a container, so rdb12 changes whenever either one is chosen and
+        ' this one handler loads the chosen view.
         ' The designer checks rdb12 before the grid has its columns; the Load event fills the page.
         If Not rdb12.IsHandleCreated Then Exit Sub
         If rdb12.Checked Then
@@ -127,14 +129,6 @@ Public Class UcPOCirPatron
             Call Load_Search(POType.pttype)
             Call Load_PatronPolicy(POType.pttype)
         End If
-    End Sub
-
-    ''' <summary>
-    ''' radioButton ประเภทสมาชิก
-    ''' </summary>
-    Private Sub rdb13_MouseCaptureChanged(sender As Object, e As System.EventArgs) Handles rdb13.MouseCaptureChanged
-        Call Load_Search(POType.pttype)
-        Call Load_PatronPolicy(POType.pttype)
     End Sub
 
     ''' <summary>
