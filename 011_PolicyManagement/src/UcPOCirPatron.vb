@@ -251,18 +251,22 @@ Public Class UcPOCirPatron
             strSQL = "select count(*) from lib_location l, lib_pttype p, lib_ptdefinition d"
             strSQL &= " where d.locationid = l.locationid"
             strSQL &= " and d.pttypeid = p.pttypeid"
-            Dim countParam As New List(Of SQLParam)
+            ' The filter is built once and added to both the count and the page query, so the
+            ' page maximum counts only the rules the grid can show.
+            Dim filterSQL As String = ""
+            'กรอง
             If keyword <> "" And order = POType.location Then
-                strSQL &= " and d.locationid = :locationid"
-                countParam.Add(New BelsaVik.Database.SQLParam(":locationid", keyword, OracleDbType.Varchar2, 100))
+                filterSQL = " and d.locationid = :locationid"
+                listSQLParam.Add(New BelsaVik.Database.SQLParam(":locationid", keyword, OracleDbType.Varchar2, 100))
             End If
             If keyword <> "" And order = POType.pttype Then
-                strSQL &= " and d.pttypeid = :pttypeid"
-                countParam.Add(New BelsaVik.Database.SQLParam(":pttypeid", keyword, OracleDbType.Varchar2, 100))
+                filterSQL = " and d.pttypeid = :pttypeid"
+                listSQLParam.Add(New BelsaVik.Database.SQLParam(":pttypeid", keyword, OracleDbType.Varchar2, 100))
             End If
+            strSQL &= filterSQL
 
             'ค้นหาจำนวนเรคอร์ดทั้งหมด
-            Dim strCount As String = DbExecute.GetResult(strSQL, countParam.ToArray)
+            Dim strCount As String = DbExecute.GetResult(strSQL, listSQLParam.ToArray)
             'ตรวจสอบการค้นหา
             If DbExecute.GetError <> "" Then
                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", {"01", FormID, 1, "1"}) & vbCrLf & DbExecute.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -280,18 +284,7 @@ Public Class UcPOCirPatron
             strSQL &= " from lib_location l, lib_pttype p, lib_ptdefinition d"
             strSQL &= " where d.locationid = l.locationid"
             strSQL &= " and d.pttypeid = p.pttypeid"
-
-
-            'กรอง
-            If keyword <> "" And order = POType.location Then
-                strSQL &= " and d.locationid = :locationid"
-                listSQLParam.Add(New BelsaVik.Database.SQLParam(":locationid", keyword, OracleDbType.Varchar2, 100))
-            End If
-
-            If keyword <> "" And order = POType.pttype Then
-                strSQL &= " and d.pttypeid = :pttypeid"
-                listSQLParam.Add(New BelsaVik.Database.SQLParam(":pttypeid", keyword, OracleDbType.Varchar2, 100))
-            End If
+            strSQL &= filterSQL
 
             If order = POType.location Then
                 strSQL &= " order by locationnamethai,pttypenamethai"
