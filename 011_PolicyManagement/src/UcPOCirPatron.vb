@@ -591,12 +591,16 @@ Public Class UcPOCirPatron
                 pageNo = pageMax
         End Select
 
-        If rdb13.Checked Then
-            Call Load_PatronPolicy(POType.pttype, Convert.ToString(cmb1.SelectedValue))
-        Else
-            Call Load_PatronPolicy(POType.location, Convert.ToString(cmb1.SelectedValue))
-        End If
+        Call Reload_PatronPolicy()
 
+    End Sub
+
+    ''' <summary>
+    ''' Loads pageNo again for the chosen view and the filter in cmb1, so every paging path keeps
+    ''' both.
+    ''' </summary>
+    Private Sub Reload_PatronPolicy()
+        Call Load_PatronPolicy(If(rdb13.Checked, POType.pttype, POType.location), Convert.ToString(cmb1.SelectedValue))
     End Sub
 
     Private Sub txtPage_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtPage.KeyUp
@@ -612,7 +616,7 @@ Public Class UcPOCirPatron
                     txtPage.Text = Math.Abs(pageMax).ToString("#,##0")
                 End If
                 pageNo = CInt(txtPage.Text)
-                Call Load_PatronPolicy(If(rdb13.Checked, POType.pttype, POType.location), Convert.ToString(cmb1.SelectedValue))
+                Call Reload_PatronPolicy()
             Else
                 ' Text that is not a number is replaced by the current page number.
                 txtPage.Text = pageNo.ToString("#,##0")
@@ -631,7 +635,7 @@ Public Class UcPOCirPatron
             pageNo = 1
             Cursor = Cursors.WaitCursor
 
-            Call Load_PatronPolicy(If(rdb13.Checked, POType.pttype, POType.location), Convert.ToString(cmb1.SelectedValue))
+            Call Reload_PatronPolicy()
 
         Catch ex As Exception
         Finally
