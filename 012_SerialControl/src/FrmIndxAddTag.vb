@@ -83,7 +83,7 @@ Public Class FrmIndxAddTag
         ' with OK as soon as the tag is complete. In offline mode it stays open until Add is
         ' pressed.
         _isAuthorityTag = GlobalVar.AuthorityTag.Contains(tbxTag.Text)
-        If GlobalVar.AuthorityTag.Contains(tbxTag.Text) OrElse tbxTag.Text <= "009" Then
+        If _isAuthorityTag OrElse tbxTag.Text <= "009" Then
             If Not BelsaVik.PublicVar.OfflineMode Then DialogResult = Windows.Forms.DialogResult.OK
         Else
             cmbInd1.Items.Clear()
