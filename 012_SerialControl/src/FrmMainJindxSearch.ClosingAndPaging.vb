@@ -4,6 +4,21 @@ Partial Public NotInheritable Class FrmMainJindxSearch
     Implements BelsaVik.ItfJindxSearch
 
     ''' <summary>
+    ''' Deletes the lock row of bibid held by this workstation and officer, on the connection db
+    ''' has open. Locks held elsewhere are left untouched.
+    ''' </summary>
+    Private Sub DeleteOwnBibHandle(db As BelsaVik.Database.DbExecute, bibid As String)
+        strSQL = "delete from lib_bibhandle where(bibid=:bibid)"
+        strSQL += " and (ipaddress = :ipaddress)"
+        strSQL += " and (officerid = :officerid)"
+        Comm = New OracleCommand(strSQL, db.Conn)
+        Comm.Parameters.Add(New OracleParameter("bibid", bibid))
+        Comm.Parameters.Add(New OracleParameter("ipaddress", BelsaVik.getIP.IP))
+        Comm.Parameters.Add(New OracleParameter("officerid", BelsaVik.Member.Users.UserID))
+        Comm.ExecuteNonQuery()
+    End Sub
+
+    ''' <summary>
     ''' The lock row in lib_bibhandle is keyed by bibid, workstation IP and officer ID, so each
     ''' delete in this handler removes only the lock held by this workstation and user. Any path
     ''' that leaves the handler without setting e.Cancel lets the form close.
@@ -164,14 +179,7 @@ Partial Public NotInheritable Class FrmMainJindxSearch
                                         Comm.Parameters.Add(New OracleParameter("checkinid", checkin_id))
                                         Comm.ExecuteNonQuery()
 
-                                        strSQL = "delete from lib_bibhandle where(bibid=:bibid)"
-                                        strSQL += " and (ipaddress = :ipaddress)"
-                                        strSQL += " and (officerid = :officerid)"
-                                        Comm = New OracleCommand(strSQL, db.Conn)
-                                        Comm.Parameters.Add(New OracleParameter("bibid", bibId))
-                                        Comm.Parameters.Add(New OracleParameter("ipaddress", BelsaVik.getIP.IP))
-                                        Comm.Parameters.Add(New OracleParameter("officerid", BelsaVik.Member.Users.UserID))
-                                        Comm.ExecuteNonQuery()
+                                        DeleteOwnBibHandle(db, bibId)
 
                                     Catch ex As Exception
                                         MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "05", formID, 10, "1") & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -194,14 +202,7 @@ Partial Public NotInheritable Class FrmMainJindxSearch
                                         Comm.Parameters.Add(New OracleParameter("checkinid", checkin_id))
                                         Comm.ExecuteNonQuery()
 
-                                        strSQL = "delete from lib_bibhandle where(bibid=:bibid)"
-                                        strSQL += " and (ipaddress = :ipaddress)"
-                                        strSQL += " and (officerid = :officerid)"
-                                        Comm = New OracleCommand(strSQL, db.Conn)
-                                        Comm.Parameters.Add(New OracleParameter("bibid", bibId))
-                                        Comm.Parameters.Add(New OracleParameter("ipaddress", BelsaVik.getIP.IP))
-                                        Comm.Parameters.Add(New OracleParameter("officerid", BelsaVik.Member.Users.UserID))
-                                        Comm.ExecuteNonQuery()
+                                        DeleteOwnBibHandle(db, bibId)
 
                                     Catch ex As Exception
                                         MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "05", formID, 10, "2") & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -221,14 +222,7 @@ Partial Public NotInheritable Class FrmMainJindxSearch
                     Else
                         If db.OpenConn() Then
                             Try
-                                strSQL = "delete from lib_bibhandle where(bibid=:bibid)"
-                                strSQL += " and (ipaddress = :ipaddress)"
-                                strSQL += " and (officerid = :officerid)"
-                                Comm = New OracleCommand(strSQL, db.Conn)
-                                Comm.Parameters.Add(New OracleParameter("bibid", bibId))
-                                Comm.Parameters.Add(New OracleParameter("ipaddress", BelsaVik.getIP.IP))
-                                Comm.Parameters.Add(New OracleParameter("officerid", BelsaVik.Member.Users.UserID))
-                                Comm.ExecuteNonQuery()
+                                DeleteOwnBibHandle(db, bibId)
 
                             Catch ex As Exception
                                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "05", formID, 10, "1") & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -250,14 +244,7 @@ Partial Public NotInheritable Class FrmMainJindxSearch
                             'ลบ bibhandle
                             If db.OpenConn() Then
                                 Try
-                                    strSQL = "delete from lib_bibhandle where(bibid=:bibid)"
-                                    strSQL += " and (ipaddress = :ipaddress)"
-                                    strSQL += " and (officerid = :officerid)"
-                                    Comm = New OracleCommand(strSQL, db.Conn)
-                                    Comm.Parameters.Add(New OracleParameter("bibid", bibId))
-                                    Comm.Parameters.Add(New OracleParameter("ipaddress", BelsaVik.getIP.IP))
-                                    Comm.Parameters.Add(New OracleParameter("officerid", BelsaVik.Member.Users.UserID))
-                                    Comm.ExecuteNonQuery()
+                                    DeleteOwnBibHandle(db, bibId)
 
                                 Catch ex As Exception
                                     MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "05", formID, 10, "3") & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -275,14 +262,7 @@ Partial Public NotInheritable Class FrmMainJindxSearch
                             'ลบ bibhandle
                             If db.OpenConn() Then
                                 Try
-                                    strSQL = "delete from lib_bibhandle where(bibid=:bibid)"
-                                    strSQL += " and (ipaddress = :ipaddress)"
-                                    strSQL += " and (officerid = :officerid)"
-                                    Comm = New OracleCommand(strSQL, db.Conn)
-                                    Comm.Parameters.Add(New OracleParameter("bibid", bibId))
-                                    Comm.Parameters.Add(New OracleParameter("ipaddress", BelsaVik.getIP.IP))
-                                    Comm.Parameters.Add(New OracleParameter("officerid", BelsaVik.Member.Users.UserID))
-                                    Comm.ExecuteNonQuery()
+                                    DeleteOwnBibHandle(db, bibId)
 
                                 Catch ex As Exception
                                     MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "05", formID, 10, "4") & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -304,16 +284,9 @@ Partial Public NotInheritable Class FrmMainJindxSearch
                         'ลบ bibhandle
                         If db.OpenConn() Then
                             Try
-                                strSQL = "delete from lib_bibhandle where(bibid=:bibid)"
-                                strSQL += " and (ipaddress = :ipaddress)"
-                                strSQL += " and (officerid = :officerid)"
-                                Comm = New OracleCommand(strSQL, db.Conn)
                                 ' This branch uses the grid's ID, because the editor's ID is only
                                 ' read in the branches above.
-                                Comm.Parameters.Add(New OracleParameter("bibid", bibidcheckin))
-                                Comm.Parameters.Add(New OracleParameter("ipaddress", BelsaVik.getIP.IP))
-                                Comm.Parameters.Add(New OracleParameter("officerid", BelsaVik.Member.Users.UserID))
-                                Comm.ExecuteNonQuery()
+                                DeleteOwnBibHandle(db, bibidcheckin)
 
                             Catch ex As Exception
                                 MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "05", formID, 10, "4") & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
