@@ -367,8 +367,10 @@ Partial Public Class MCheckin
                 '-----------------------------------
                 dt = Nothing
 
-                strSQL = "select count(checkstatus) as cnt from lib_srlcheckin where checkinid in (" & Fc.subSymbol(StrList) & ") and checkstatus not in(46, 48) and (issuetype is null or issuetype <> '50')"
-                Comm = New OracleCommand(strSQL, sysDb.Conn)
+                Comm = New OracleCommand("", sysDb.Conn)
+                Comm.BindByName = True
+                strSQL = "select count(checkstatus) as cnt from lib_srlcheckin where checkinid in (" & AddInParams(Comm, "id", Fc.subSymbol(StrList).Split(",")) & ") and checkstatus not in(46, 48) and (issuetype is null or issuetype <> '50')"
+                Comm.CommandText = strSQL
                 bdNum = Comm.ExecuteScalar
                 If bdNum = 0 Then
                 ' Issues of the existing binding go back to checkstatus 46 with bindid NULL, since
