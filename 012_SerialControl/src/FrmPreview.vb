@@ -138,7 +138,6 @@ Public Class FrmPreview
         Dim unitbind As Integer
         Dim tmpBind As Integer
         Dim NextBind As Integer
-        Dim StrError As String = ""
         Dim Db As New DbExecute
         Dim Comm As OracleCommand
         Dim Dr As OracleDataReader = Nothing
@@ -443,9 +442,6 @@ Public Class FrmPreview
                     Next
                 End With
 
-            Catch ex As Exception
-                StrError = ex.Message
-                Throw
             Finally
                 If Dr IsNot Nothing AndAlso Not Dr.IsClosed Then Dr.Close()
                 Db.CloseConn()
