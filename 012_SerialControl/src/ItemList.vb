@@ -216,11 +216,8 @@ Public Class ItemList
 
     Private Sub cmbLocation_SelectionChangeCommit(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbLocation.SelectionChangeCommitted
         loadItem(pageNo1)
-        If pageNo1 > 1 Then
-            pageMax = CInt(Math.Ceiling(totalRecord / CInt(tscPage1.Text)))
-            If pageMax = 0 Then pageMax = 1
-            If pageMax < pageNo1 Then loadItem(pageMax)
-        End If
+        ' loadItem has set pageMax for the chosen location; a page past it is reloaded as the last.
+        If pageMax < pageNo1 Then loadItem(pageMax)
     End Sub
 
     ''' <summary>
