@@ -330,10 +330,6 @@ Public Class FrmMergeCheck
             IDate = Format(dtpDate.Value, "yyyyMMdd")
         End If
 
-        ' Nothing is written to the database before this check, so an early exit leaves every
-        ' record unchanged.
-        If CheckValue() = False Then Exit Sub
-
         ' Chk is replaced below by the new check-in id. From here on, every query against the
         ' source records must use aChk, which keeps the original comma-separated list.
         Dim aChk As String = Chk
@@ -612,6 +608,7 @@ Public Class FrmMergeCheck
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
+        ' SaveData writes without checking, so the levels are checked here, before anything is written.
         If CheckValue() = False Then Exit Sub
         SaveData()
         Me.DialogResult = Windows.Forms.DialogResult.OK
