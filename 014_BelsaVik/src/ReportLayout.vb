@@ -221,9 +221,9 @@ Public Class ReportLayout
                 setNodeProperty(xmlDoc, bStyle, "FontSize", bFont.SizeInPoints & "pt")
                 ' Each style flag is tested on its own, so a combined style such as bold italic
                 ' sets both weight and style.
-                setNodeProperty(xmlDoc, bStyle, "FontWeight", If((bFont.Style And FontStyle.Bold) = FontStyle.Bold, "Bold", "Default"))
-                setNodeProperty(xmlDoc, bStyle, "FontStyle", If((bFont.Style And FontStyle.Italic) = FontStyle.Italic, "Italic", "Default"))
-                setNodeProperty(xmlDoc, bStyle, "TextDecoration", If((bFont.Style And FontStyle.Underline) = FontStyle.Underline, "Underline", "Default"))
+                setNodeProperty(xmlDoc, bStyle, "FontWeight", If(bFont.Bold, "Bold", "Default"))
+                setNodeProperty(xmlDoc, bStyle, "FontStyle", If(bFont.Italic, "Italic", "Default"))
+                setNodeProperty(xmlDoc, bStyle, "TextDecoration", If(bFont.Underline, "Underline", "Default"))
                 bFont = Nothing
 
                 setNodeProperty(xmlDoc, xn, "Left", "0cm")
@@ -308,9 +308,9 @@ Public Class ReportLayout
                 Dim bStyle As Xml.XmlNode = xn("Paragraphs")("Paragraph")("TextRuns")("TextRun")("Style")
                 setNodeProperty(xmlDoc, bStyle, "FontFamily", bFont.FontFamily.Name)
                 setNodeProperty(xmlDoc, bStyle, "FontSize", bFont.SizeInPoints & "pt")
-                setNodeProperty(xmlDoc, bStyle, "FontWeight", If((bFont.Style And FontStyle.Bold) = FontStyle.Bold, "Bold", "Default"))
-                setNodeProperty(xmlDoc, bStyle, "FontStyle", If((bFont.Style And FontStyle.Italic) = FontStyle.Italic, "Italic", "Default"))
-                setNodeProperty(xmlDoc, bStyle, "TextDecoration", If((bFont.Style And FontStyle.Underline) = FontStyle.Underline, "Underline", "Default"))
+                setNodeProperty(xmlDoc, bStyle, "FontWeight", If(bFont.Bold, "Bold", "Default"))
+                setNodeProperty(xmlDoc, bStyle, "FontStyle", If(bFont.Italic, "Italic", "Default"))
+                setNodeProperty(xmlDoc, bStyle, "TextDecoration", If(bFont.Underline, "Underline", "Default"))
                 bFont = Nothing
 
                 setNodeProperty(xmlDoc, xn, "Left", "0cm")
@@ -325,9 +325,9 @@ Public Class ReportLayout
                 Dim bStyle As Xml.XmlNode = xn("Paragraphs")("Paragraph")("TextRuns")("TextRun")("Style")
                 setNodeProperty(xmlDoc, bStyle, "FontFamily", bFont.FontFamily.Name)
                 setNodeProperty(xmlDoc, bStyle, "FontSize", bFont.SizeInPoints & "pt")
-                setNodeProperty(xmlDoc, bStyle, "FontWeight", If((bFont.Style And FontStyle.Bold) = FontStyle.Bold, "Bold", "Default"))
-                setNodeProperty(xmlDoc, bStyle, "FontStyle", If((bFont.Style And FontStyle.Italic) = FontStyle.Italic, "Italic", "Default"))
-                setNodeProperty(xmlDoc, bStyle, "TextDecoration", If((bFont.Style And FontStyle.Underline) = FontStyle.Underline, "Underline", "Default"))
+                setNodeProperty(xmlDoc, bStyle, "FontWeight", If(bFont.Bold, "Bold", "Default"))
+                setNodeProperty(xmlDoc, bStyle, "FontStyle", If(bFont.Italic, "Italic", "Default"))
+                setNodeProperty(xmlDoc, bStyle, "TextDecoration", If(bFont.Underline, "Underline", "Default"))
                 bFont = Nothing
 
                 setNodeProperty(xmlDoc, xn, "Left", "0cm")

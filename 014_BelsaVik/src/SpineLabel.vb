@@ -143,7 +143,7 @@ Public Class SpineLabel
                 Else
                     font = SpineLabel.getFontFromString(template.cLabelFont)
                 End If
-                myNewRow("CallnoFont") = font.FontFamily.Name & "|" & font.SizeInPoints & "pt|" & If((font.Style And FontStyle.Bold) = FontStyle.Bold, "Bold", "Default") & "|" & If((font.Style And FontStyle.Italic) = FontStyle.Italic, "Italic", "Default")
+                myNewRow("CallnoFont") = font.FontFamily.Name & "|" & font.SizeInPoints & "pt|" & If(font.Bold, "Bold", "Default") & "|" & If(font.Italic, "Italic", "Default")
                 myTable.Rows.Add(myNewRow)
             Next
         Else
@@ -176,7 +176,7 @@ Public Class SpineLabel
                 Else
                     font = SpineLabel.getFontFromString(template.cLabelFont)
                 End If
-                myNewRow("CallnoFont") = font.FontFamily.Name & "|" & font.SizeInPoints & "pt|" & If((font.Style And FontStyle.Bold) = FontStyle.Bold, "Bold", "Default") & "|" & If((font.Style And FontStyle.Italic) = FontStyle.Italic, "Italic", "Default")
+                myNewRow("CallnoFont") = font.FontFamily.Name & "|" & font.SizeInPoints & "pt|" & If(font.Bold, "Bold", "Default") & "|" & If(font.Italic, "Italic", "Default")
                 myTable.Rows.Add(myNewRow)
                 nn += 1
             Next
