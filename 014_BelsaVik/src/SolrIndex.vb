@@ -1242,13 +1242,7 @@ Public Class SolrIndex
         Dim myHttpWebRequest As System.Net.WebRequest
         myHttpWebRequest = System.Net.WebRequest.Create(reqURI)
         If CType(GetSetting("ElveRix", "Solr", "useproxy", "false"), Boolean) Then
-            Dim proxy As New System.Net.WebProxy(LocalSettings.Default.ProxyAddress, LocalSettings.Default.ProxyPort)
-            If LocalSettings.Default.ProxyUsername <> "" And LocalSettings.Default.ProxyPassword <> "" Then
-                proxy.Credentials = New System.Net.NetworkCredential(LocalSettings.Default.ProxyUsername, LocalSettings.Default.ProxyPassword)
-            Else
-                proxy.UseDefaultCredentials = True
-            End If
-            myHttpWebRequest.Proxy = proxy
+            myHttpWebRequest.Proxy = mySolrWebRequestFactory.CreateProxy()
         End If
 
         Try

@@ -4,6 +4,18 @@ Imports System.Net
 Public Class mySolrWebRequestFactory : Implements IHttpWebRequestFactory
 
     Public Function Create(url As System.Uri) As HttpWebAdapters.IHttpWebRequest Implements HttpWebAdapters.IHttpWebRequestFactory.Create
+        ' The cast fails for schemes other than http or https.
+        Dim request As System.Net.HttpWebRequest = CType(System.Net.WebRequest.Create(url), System.Net.HttpWebRequest)
+        request.Proxy = CreateProxy()
+        Dim reqAdapter As IHttpWebRequest = New Adapters.HttpWebRequestAdapter(request)
+        Return reqAdapter
+    End Function
+
+    ''' <summary>
+    ''' The LocalSettings proxy, also given to the plain commit requests that do not go through
+    ''' SolrNet.
+    ''' </summary>
+    Friend Shared Function CreateProxy() As WebProxy
         Dim ServerIP As String = LocalSettings.Default.ProxyAddress
         Dim PortNo As Integer = LocalSettings.Default.ProxyPort
         Dim username As String = LocalSettings.Default.ProxyUsername
@@ -20,11 +32,6 @@ Public Class mySolrWebRequestFactory : Implements IHttpWebRequestFactory
         Else
             proxy.UseDefaultCredentials = True
         End If
-
-        ' The cast fails for schemes other than http or https.
-        Dim request As System.Net.HttpWebRequest = CType(System.Net.WebRequest.Create(url), System.Net.HttpWebRequest)
-        request.Proxy = proxy
-        Dim reqAdapter As IHttpWebRequest = New Adapters.HttpWebRequestAdapter(request)
-        Return reqAdapter
+        Return proxy
     End Function
 End Class

@@ -252,13 +252,7 @@ Namespace IndexSolr
             Dim cmdurl As New Uri(solrurl & "/update?commit=true")
             Dim req = System.Net.WebRequest.Create(cmdurl)
             If LocalSettings.Default.ProxyUsed = True Then
-                Dim objProxy As New System.Net.WebProxy(LocalSettings.Default.ProxyAddress, LocalSettings.Default.ProxyPort)
-                If LocalSettings.Default.ProxyUsername <> "" And LocalSettings.Default.ProxyPassword <> "" Then
-                    objProxy.Credentials = New System.Net.NetworkCredential(LocalSettings.Default.ProxyUsername, LocalSettings.Default.ProxyPassword)
-                Else
-                    objProxy.UseDefaultCredentials = True
-                End If
-                req.Proxy = objProxy
+                req.Proxy = Global.BelsaVik.mySolrWebRequestFactory.CreateProxy()
             End If
             Dim resp = req.GetResponse()
             resp.Close()
