@@ -81,7 +81,6 @@ Public Class ReportLayout
             template.bLogoHeight = 0
         End If
 
-        Dim g As Graphics
         Dim nNameSize As New SizeF(0, 0)
         Dim bNameSize As New SizeF(0, 0)
         Dim fooSize As New SizeF(0, 0)
@@ -90,39 +89,19 @@ Public Class ReportLayout
         If template.nDisplay AndAlso template.nShowName Then
             ' The 1x1 bitmap exists only to supply a Graphics for MeasureString. Sizes come back
             ' in pixels and are converted with px2cm.
-            Using bmp As New Bitmap(1, 1), fnt As Font = SpineLabel.getFontFromString(template.nLabelFont)
-                g = Graphics.FromImage(bmp)
-                nNameSize = g.MeasureString(template.gLibName, fnt)
-                g.Dispose()
-            End Using
+            nNameSize = SpineLabel.measureText(template.gLibName, SpineLabel.getFontFromString(template.nLabelFont))
         End If
         If template.bShowName Then
-            Using bmp As New Bitmap(1, 1), fnt As Font = SpineLabel.getFontFromString(template.bLabelFont)
-                g = Graphics.FromImage(bmp)
-                bNameSize = g.MeasureString(template.gLibName, fnt)
-                g.Dispose()
-            End Using
+            bNameSize = SpineLabel.measureText(template.gLibName, SpineLabel.getFontFromString(template.bLabelFont))
         End If
         If template.gShowFooter Then
-            Using bmp As New Bitmap(1, 1), fnt As New Font("Tahoma", 10)
-                g = Graphics.FromImage(bmp)
-                fooSize = g.MeasureString(SampleTest.barcode, fnt)
-                g.Dispose()
-            End Using
+            fooSize = SpineLabel.measureText(SampleTest.barcode, New Font("Tahoma", 10))
         End If
         If template.bShowTitle Then
-            Using bmp As New Bitmap(1, 1), fnt As Font = SpineLabel.getFontFromString(template.bTitleFont)
-                g = Graphics.FromImage(bmp)
-                bTitleSize = g.MeasureString(template.gLibName, fnt)
-                g.Dispose()
-            End Using
+            bTitleSize = SpineLabel.measureText(template.gLibName, SpineLabel.getFontFromString(template.bTitleFont))
         End If
         If template.bShowAccNo Then
-            Using bmp As New Bitmap(1, 1), fnt As Font = SpineLabel.getFontFromString(template.bTitleFont)
-                g = Graphics.FromImage(bmp)
-                bAccNoSize = g.MeasureString(template.gLibName, fnt)
-                g.Dispose()
-            End Using
+            bAccNoSize = SpineLabel.measureText(template.gLibName, SpineLabel.getFontFromString(template.bTitleFont))
         End If
 
         ' Sums the height of the barcode column stack: logo, name, barcode, title and accession

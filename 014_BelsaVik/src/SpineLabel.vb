@@ -31,9 +31,7 @@ Public Class SpineLabel
         If template.gShowFooter = True Then
             ' The footer height is measured from the sample barcode in Tahoma 10, not from each
             ' item's own barcode.
-            Using bmp As New Bitmap(1, 1), ms As Graphics = Graphics.FromImage(bmp), fnt As New Font("Tahoma", 10)
-                h += ms.MeasureString(SampleTest.barcode, fnt).Height + SpineLabel.cm2px(template.gVerSpace)
-            End Using
+            h += SpineLabel.measureText(SampleTest.barcode, New Font("Tahoma", 10)).Height + SpineLabel.cm2px(template.gVerSpace)
         Else
             h += SpineLabel.cm2px(template.gVerSpace)
 
@@ -334,10 +332,7 @@ Public Class SpineLabel
     End Function
 
     Public Shared Function getLocationImage(template As LabelSetting) As Image
-        Dim size1 As SizeF
-        Using bmp As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(bmp), fnt As Font = SpineLabel.getFontFromString(template.nLabelFont)
-            size1 = g.MeasureString(template.gLibName, fnt)
-        End Using
+        Dim size1 As SizeF = SpineLabel.measureText(template.gLibName, SpineLabel.getFontFromString(template.nLabelFont))
         ' Centres the library name across the call-number height, which becomes the vertical
         ' length after the 270-degree turn. With a height of 3 cm (113.39 px) and text 80 px wide,
         ' x is 16.7; text that is wider starts at 0.
@@ -356,6 +351,17 @@ Public Class SpineLabel
         aGraphics.Dispose()
         img.RotateFlip(RotateFlipType.Rotate270FlipNone)
         Return img
+    End Function
+
+    ''' <summary>
+    ''' Measures text in pixels with the Graphics of a 1x1 bitmap, then disposes the font.
+    ''' </summary>
+    Friend Shared Function measureText(ByVal text As String, ByVal font As Font) As SizeF
+        Using font
+            Using bmp As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(bmp)
+                Return g.MeasureString(text, font)
+            End Using
+        End Using
     End Function
 
     ''' <summary>
