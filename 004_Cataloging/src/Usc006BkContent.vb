@@ -41,7 +41,6 @@ Public NotInheritable Class Usc006BkContent
             Dim strError As String = db.GetError
             If Not strError = "" Then
                 MessageBox.Show(strError, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                Return
             End If
             Return
         End If

@@ -36,7 +36,6 @@ Public NotInheritable Class Usc006BkIllustration
             errmsg = db.GetError
             If errmsg <> "" Then
                 MessageBox.Show(errmsg, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                Return
             End If
             Return
         End If

@@ -44,7 +44,6 @@ Public NotInheritable Class Usc006CrContent
             errInfo = db.GetError
             If errInfo <> "" Then
                 MessageBox.Show(errInfo, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                Return
             End If
             Return
         End If

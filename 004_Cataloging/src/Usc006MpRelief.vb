@@ -39,7 +39,6 @@ Public NotInheritable Class Usc006MpRelief
             errMsg = db.GetError
             If errMsg <> "" Then
                 MessageBox.Show(errMsg, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                Exit Sub
             End If
             Exit Sub
         End If

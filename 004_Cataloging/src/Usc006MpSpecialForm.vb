@@ -46,7 +46,6 @@ Partial Public NotInheritable Class Usc006MpSpecialForm
             sErr = oExecSql.GetError
             If sErr <> "" Then
                 MessageBox.Show(sErr, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                Exit Sub
             End If
             Exit Sub
         End If

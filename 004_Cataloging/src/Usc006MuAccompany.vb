@@ -45,7 +45,6 @@ Public NotInheritable Class Usc006MuAccompany
             msg = db.GetError
             If msg <> "" Then
                 MessageBox.Show(msg, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                Return
             End If
             Return
         End If

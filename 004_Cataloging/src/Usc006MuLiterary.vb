@@ -43,7 +43,6 @@ Public NotInheritable Class Usc006MuLiterary
             Dim err As String = db.GetError
             If err <> "" Then
                 MessageBox.Show(err, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                Exit Sub
             End If
             Exit Sub
         End If
