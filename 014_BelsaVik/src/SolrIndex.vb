@@ -255,11 +255,18 @@ Public Class SolrIndex
 
     End Function
 
-    Private Function ConnectSolr() As Boolean
-        ' A per-user registry value under ElveRix\Solr overrides the solrurl parameter. An
-        ' empty value falls back to the parameter.
+    ''' <summary>
+    ''' A per-user registry value under ElveRix\Solr overrides the solrurl parameter. An empty
+    ''' value falls back to the parameter.
+    ''' </summary>
+    Private Function solrUrl() As String
         Dim url As String = GetSetting("ElveRix", "Solr", "solrurl")
         If url = "" Then url = Parameters.getParam("solrurl")
+        Return url
+    End Function
+
+    Private Function ConnectSolr() As Boolean
+        Dim url As String = solrUrl()
 
         ' Converting the String to Boolean accepts True/False text or a number. Any other stored
         ' value throws here, outside the Try, to the caller.
@@ -1235,9 +1242,7 @@ Public Class SolrIndex
         ' The URL is chosen as in ConnectSolr, the registry value first and then the solrurl
         ' parameter, and the GET goes through the LocalSettings proxy when useproxy is set, as
         ' mySolrWebRequestFactory sends it.
-        Dim url As String = GetSetting("ElveRix", "Solr", "solrurl")
-        If url = "" Then url = Parameters.getParam("solrurl")
-        Dim reqURI As Uri = New Uri(url & "/update?commit=true")
+        Dim reqURI As Uri = New Uri(solrUrl() & "/update?commit=true")
 
         Dim myHttpWebRequest As System.Net.WebRequest
         myHttpWebRequest = System.Net.WebRequest.Create(reqURI)
