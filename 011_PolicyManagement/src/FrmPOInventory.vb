@@ -1131,6 +1131,6 @@ Public Class FrmPOInventory
     Private Sub dgvIndex_RowPrePaint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewRowPrePaintEventArgs) Handles dgvIndex.RowPrePaint
         ' Numbering continues across pages: on page 2 the first row (index 0) shows 31. It is
         ' rewritten on every prepaint, so it follows page changes without a rebind.
-        If CStr(dgvIndex.Rows(e.RowIndex).Cells(ColNo.Name).Value) <> CStr(((pageNo - 1) * perPage + e.RowIndex + 1).ToString("#,##0")) Then dgvIndex.Rows(e.RowIndex).Cells(ColNo.Name).Value = ((pageNo - 1) * perPage + e.RowIndex + 1).ToString("#,##0")
+        If CStr(dgvIndex.Rows(e.RowIndex).Cells(ColNo.Name).Value) <> ((pageNo - 1) * perPage + e.RowIndex + 1).ToString("#,##0") Then dgvIndex.Rows(e.RowIndex).Cells(ColNo.Name).Value = ((pageNo - 1) * perPage + e.RowIndex + 1).ToString("#,##0")
     End Sub
 End Class
