@@ -117,7 +117,7 @@ Public Class UcPOCirPatron
     ''' <summary>
     ''' radioButton Location
     ''' </summary>
-    Private Sub rdb12_MouseCaptureChanged(sender As Object, e As System.EventArgs) Handles rdb12.CheckedChanged
+    Private Sub rdb12_CheckedChanged(sender As Object, e As System.EventArgs) Handles rdb12.CheckedChanged
         ' The two buttons share a container, so rdb12 changes whenever either one is chosen and
         ' this one handler loads the chosen view.
         ' The designer checks rdb12 before the grid has its columns; the Load event fills the page.
