@@ -452,14 +452,12 @@ Public Class AcqPolicy
     ''' the officer, the two units and their approvers.
     ''' </summary>
     Public Function QueryTransferDoc(ByVal docname As String, ByVal tnfid As String, ByVal isdoc As Integer) As DataTable
-        Dim dt = Rows("select t.* from lib_acqtransfer t where t.tnfid = :tnfid", New SQLParam(":tnfid", tnfid))
-        Return AddDocument(dt, docname, isdoc, "transferor", "transferee")
+        Return AddDocument(Rows("select t.* from lib_acqtransfer t where t.tnfid = :tnfid", New SQLParam(":tnfid", tnfid)), docname, isdoc, "transferor", "transferee")
     End Function
 
     ''' <summary>A borrowing with its document template, as QueryTransferDoc.</summary>
     Public Function QueryBorrowDoc(ByVal docname As String, ByVal borid As String, ByVal isdoc As Integer) As DataTable
-        Dim dt = Rows("select br.* from lib_acqborrowing br where br.borid = :borid", New SQLParam(":borid", borid))
-        Return AddDocument(dt, docname, isdoc, "lender", "borrower")
+        Return AddDocument(Rows("select br.* from lib_acqborrowing br where br.borid = :borid", New SQLParam(":borid", borid)), docname, isdoc, "lender", "borrower")
     End Function
 
     Private Function AddDocument(ByVal dt As DataTable, ByVal docname As String, ByVal isdoc As Integer, ByVal fromCol As String, ByVal toCol As String) As DataTable

@@ -121,8 +121,7 @@ Public Class FrmPOSrlBinding
     Private Sub deleteBindPara(ByVal arBindPara As Dictionary(Of String, String))
         Dim DbExecute As New Database.DbExecute
         For Each dr As KeyValuePair(Of String, String) In arBindPara
-            Dim msg2 As String = getMessage("ท่านต้องการการลบรายการเอกสารของสาขา""{0}"" ใช่หรือไม่ ", dr.Value)
-            If MessageBox.Show(msg2, "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+            If MessageBox.Show(getMessage("ท่านต้องการการลบรายการเอกสารของสาขา""{0}"" ใช่หรือไม่ ", dr.Value), "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                 strSQL = "delete from LIB_SRLBINDINGPARAMETER where locationid=:locationid"
                 DbExecute.OpenConn(Nothing)
                 Try

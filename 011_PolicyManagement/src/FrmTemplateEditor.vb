@@ -171,8 +171,7 @@ Public Class FrmTemplateEditor
             txtName.Focus()
             Return
         End If
-        Dim tags = (From r As DataGridViewRow In dgvLine.Rows Select CStr(r.Cells(0).Value)).ToList
-        Dim bad = BadTagLine(tags)
+        Dim bad = BadTagLine((From r As DataGridViewRow In dgvLine.Rows Select CStr(r.Cells(0).Value)).ToList)
         If bad >= 0 Then
             MessageBox.Show(getMessage("เขตข้อมูลบรรทัดที่ {0} ต้องมี 3 ตัวอักษร", bad + 1), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             dgvLine.CurrentCell = dgvLine.Rows(bad).Cells(0)
