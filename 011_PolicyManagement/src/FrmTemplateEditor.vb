@@ -117,12 +117,12 @@ Public Class FrmTemplateEditor
 
     ''' <summary>A stored subfield text as the grid shows it: each delimiter as the library's sign.</summary>
     Public Shared Function ToScreen(ByVal stored As String) As String
-        Return stored.Replace(ChrW(31), Sign)
+        Return stored.Replace(ChrW(Constants.US), Sign)
     End Function
 
     ''' <summary>The grid's subfield text as it is stored: each sign as the MARC subfield delimiter.</summary>
     Public Shared Function ToStored(ByVal screen As String) As String
-        Return screen.Replace(Sign, ChrW(31))
+        Return screen.Replace(Sign, ChrW(Constants.US))
     End Function
 
     Private Sub LoadLines(ByVal sql As String, ParamArray ByVal params() As SQLParam)
