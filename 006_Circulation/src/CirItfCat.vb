@@ -16,7 +16,7 @@ Public Class CirItfCat
             Dim itftype As Type = dllAss.GetType(dllAss.GetName.Name & ".FrmItem")
             If GetType(ItfItem).IsAssignableFrom(itftype) Then
                 Dim act As ItfItem = CType(Activator.CreateInstance(itftype), ItfItem)
-                Dim form As Form = CType(act.getForm(bibid, itemid, mode), Form)
+                Dim form As Form = act.getForm(bibid, itemid, mode)
                 form.ShowDialog()
             End If
         Else
@@ -31,7 +31,7 @@ Public Class CirItfCat
             Dim itftype As Type = dllAss.GetType(dllAss.GetName.Name & ".FrmSearch")
             If GetType(ItfCatSearch).IsAssignableFrom(itftype) Then
                 Dim act As ItfCatSearch = CType(Activator.CreateInstance(itftype), ItfCatSearch)
-                Dim form As Form = CType(act.getForm(BelsaVik.SearchFrom.Circulation, "", BelsaVik.SelectMode.single), Form)
+                Dim form As Form = act.getForm(BelsaVik.SearchFrom.Circulation, "", BelsaVik.SelectMode.single)
                 ' The chosen ID is read from act, and only after an OK close.
                 If form.ShowDialog() = DialogResult.OK Then
                     Y = act.getBibID
@@ -55,7 +55,7 @@ Public Class CirItfCat
                 Dim act As ItfCatSearch = CType(Activator.CreateInstance(itftype), ItfCatSearch)
                 ' This is the same FrmSearch type as the title search. SearchFrom.Item switches it
                 ' to item selection.
-                Dim form As Form = CType(act.getForm(BelsaVik.SearchFrom.Item, "", BelsaVik.SelectMode.single), Form)
+                Dim form As Form = act.getForm(BelsaVik.SearchFrom.Item, "", BelsaVik.SelectMode.single)
                 If form.ShowDialog() = DialogResult.OK Then
                     Y = act.getItemID
                 End If

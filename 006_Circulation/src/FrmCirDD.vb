@@ -460,7 +460,7 @@ Public Class FrmCirDD
         If IsNothing(dtDDList) Then
             Exit Sub
         End If
-        For Each dr As DataRow In CType(dtDDList, DataTable).Rows
+        For Each dr As DataRow In dtDDList.Rows
             ' Values are positional and must follow the dgvDDList column order in the designer:
             ' check box, row number, barcode, title, class (collection), request date, branch
             ' name, send date, two icons, a blank, then branch id, user id, item id and request

@@ -45,7 +45,7 @@ Public Class FrmCirDDSendResult
 
     End Sub
     Private Sub txtGRPID_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtGRPCODE.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             btnGRPCODE_Click(sender, New System.EventArgs)
         End If
     End Sub
@@ -312,12 +312,12 @@ Public Class FrmCirDDSendResult
                         Dim objPatron As New CirPatron(objread.DDREQGRPUSERID, True)
                         '---- เช็คยอดเงินประกัน พร้อมทั้งเติมเงิน ----
                         If CirMod.PartDeposit Then
-                            If CType(objPatron.CurrentDeposit, Double) < objread.DDREQGRPSUMPAY Then
+                            If objPatron.CurrentDeposit < objread.DDREQGRPSUMPAY Then
                                 If MessageBox.Show(getMessage("เงินประกันคงเหลือไม่เพียงพอ ต้องการเติมเงินประกันหรือไม่?"), "", _
                                                        MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then ' ต้องการเติมเงินประกัน
                                     CirItfPatron.LoadPatronDeposit(objPatron.rPatronid)
                                     objPatron.CurrentDeposit = CirPatron.GetCurrentDeposit(objPatron.rPatronid)
-                                    If CType(objPatron.CurrentDeposit, Double) < objread.DDREQGRPSUMPAY Then
+                                    If objPatron.CurrentDeposit < objread.DDREQGRPSUMPAY Then
                                         Exit Sub
                                     End If
                                 Else

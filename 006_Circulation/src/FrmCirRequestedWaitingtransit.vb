@@ -15,7 +15,7 @@ Public Class FrmCirRequestedWaitingtransit : Inherits BelsaVik._inheritForm : Im
     Dim dtwaitingTransit As New DataTable
 
     Public Function getForm(ByVal Value As Boolean) As Form Implements BelsaVik.ItfCirWarning.getForm
-        Return CType(Me, Form)
+        Return Me
     End Function
 
     Public Sub New()
@@ -465,7 +465,7 @@ Public Class FrmCirRequestedWaitingtransit : Inherits BelsaVik._inheritForm : Im
         End If
         For Each dr As DataGridViewRow In dgvRequestforLoan.Rows
             dr.Visible = True
-            dr.Visible = If(LCase(dr.Cells("colRloanRtype").Value) = CStr(cbodatatype.ComboBox.SelectedValue.ToString()), True, False)
+            dr.Visible = If(LCase(dr.Cells("colRloanRtype").Value) = cbodatatype.ComboBox.SelectedValue.ToString(), True, False)
         Next
     End Sub
     Private Sub tsbPrintIntransit_Click(sender As Object, e As EventArgs) Handles tsbPrintIntransit.Click

@@ -655,7 +655,7 @@ Public Class RequestItem
                 comm.Parameters.Add(":reqdate", currntdate(0))
                 comm.Parameters.Add(":reqtime", currntdate(1))
                 comm.Parameters.Add(":officerid", CirMod.UserOfficer)
-                comm.Parameters.Add(":reqactid", CStr("2"))
+                comm.Parameters.Add(":reqactid", "2")
                 comm.CommandText = strSQL
                 comm.ExecuteNonQuery()
 
@@ -1097,7 +1097,7 @@ Public Class RequestItem
                 comm.Parameters.Add(":reqdate", currntdate(0))
                 comm.Parameters.Add(":reqtime", currntdate(1))
                 comm.Parameters.Add(":officerid", CirMod.UserOfficer)
-                comm.Parameters.Add(":reqactid", CStr("4"))
+                comm.Parameters.Add(":reqactid", "4")
                 comm.CommandText = strSQL
                 comm.ExecuteNonQuery()
 
