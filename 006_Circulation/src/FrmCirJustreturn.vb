@@ -181,7 +181,7 @@ Public Class FrmCirJustreturn
 
     Private Sub txtBarcode_KeyDown(sender As Object, e As KeyEventArgs) Handles txtBarcode.KeyDown
         If txtBarcode.Text = "" Then Exit Sub  'ถ้าบาร์โค้ดเป็นค่าว่าง ให้ออกเลย
-        If e.KeyCode = 13 Then  'ถ้าใส่ค่าเสร็จ และกด enter 
+        If e.KeyCode = Keys.Enter Then  'ถ้าใส่ค่าเสร็จ และกด enter 
             Dim Message As String
             Dim Process As String = "5"
             Try

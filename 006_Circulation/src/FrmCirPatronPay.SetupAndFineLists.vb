@@ -150,7 +150,7 @@ Partial Public Class FrmCirPatronPay
    Handles txtPatroncode.KeyDown
         If txtPatroncode.Text <> "" Then
             ' Key code 13 is Enter.
-            If e.KeyCode = 13 Then
+            If e.KeyCode = Keys.Enter Then
                 Patronid = CirPatron.GetpatronID(txtPatroncode.Text.Trim)
                 Dim bRet As Boolean = True
                 bRet = PreparePatron(Patronid)

@@ -365,7 +365,7 @@ Partial Public Class FrmCirReturn
     End Sub
     Private Sub txtPage_KeyDown(sender As Object, e As KeyEventArgs) Handles txtPage.KeyDown
         Dim index As Integer
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             Try
                 If Trim(txtPage.Text) <> "" Then
                     ' Zero or a negative number leaves index at 0, so the first page is shown. A
