@@ -455,7 +455,7 @@ Partial Public Class FrmCirPatronPay
 
                 'พิมพ์ใบเสร็จรับเงิน
 
-                If CirMod.printInvoicetype <> 0 And bret Then
+                If CirMod.printInvoicetype <> CirMod.ePrinttype.noprint And bret Then
                     Dim print As Boolean = CirUtil.PrintReceipt(invid)
                 End If
 

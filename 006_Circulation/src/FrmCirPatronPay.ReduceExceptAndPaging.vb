@@ -331,7 +331,7 @@ Partial Public Class FrmCirPatronPay
 
                 ' A receipt is printed only when printInvoicetype is not 0 and the last Pay
                 ' succeeded.
-                If CirMod.printInvoicetype <> 0 And AddFine = True Then
+                If CirMod.printInvoicetype <> CirMod.ePrinttype.noprint And AddFine = True Then
                     Dim printre As Boolean = PrintReceipt(sInvoiceid)
                 End If
                 If AddFine = True Then

@@ -42,7 +42,7 @@ Public Class PrintInvoice
     Public Sub New(ByVal fintype As String, ByVal InvoiceID As String)
         Me.fintype = fintype
         Me.InvoiceID = InvoiceID
-        If CirMod.printInvoicetype = 0 Then
+        If CirMod.printInvoicetype = CirMod.ePrinttype.noprint Then
             Exit Sub
         Else
             If Not getPrinter() Then
@@ -92,13 +92,13 @@ Public Class PrintInvoice
         Dim result As Boolean = True
         Try
             Select Case CirMod.printInvoicetype
-                Case 0
+                Case CirMod.ePrinttype.noprint
                     MessageBox.Show(MessageLanguage.getMessage(Me.GetType, "กฏกำหนด ไม่พิมพ์ใบเสร็จรับเงิน"))
-                Case 1
+                Case CirMod.ePrinttype.A4
                     ' The current, empty PrinterName is the default. If the setting is missing,
                     ' the name stays empty and Print shows the printer dialog.
                     PrinterName = GetSetting("belsavik3_0", "setting", "Printer_General", PrinterName)
-                Case 2
+                Case CirMod.ePrinttype.slip
                     PrinterName = GetSetting("belsavik3_0", "setting", "Printer_Slip", PrinterName)
             End Select
 
@@ -261,7 +261,7 @@ Public Class PrintInvoice
                                 item = rd("Title").ToString
                                 ' On the narrow slip, titles longer than 30 characters are cut. A
                                 ' 45-character title prints as its first 30 characters plus "...".
-                                If CirMod.printInvoicetype = 2 Then
+                                If CirMod.printInvoicetype = CirMod.ePrinttype.slip Then
                                     'check len
                                     If Len(item) > 30 Then
                                         align = align & Mid(item, 1, 30) & "..."
@@ -305,7 +305,7 @@ Public Class PrintInvoice
                                 align += rd("Barcode").ToString
                             Case "[TITLE]"
                                 item = rd("Title").ToString
-                                If CirMod.printInvoicetype = 2 Then
+                                If CirMod.printInvoicetype = CirMod.ePrinttype.slip Then
                                     'check len
                                     If Len(item) > 30 Then
                                         align = align & Mid(item, 1, 30) & "..."
@@ -427,7 +427,7 @@ Public Class PrintInvoice
 
     End Sub
     Public Sub Print()
-        If CirMod.printInvoicetype = 0 Then
+        If CirMod.printInvoicetype = CirMod.ePrinttype.noprint Then
             Exit Sub
         End If
 
@@ -586,7 +586,7 @@ Public Class PrintInvoice
         Dim w As Integer = (15 * i) + logoH + 50
 
         Select Case CirMod.printInvoicetype
-            Case 1
+            Case CirMod.ePrinttype.A4
                 Dim aPageSetUp As New Printing.PageSettings()
                 aPageSetUp.Landscape = False
                 ' Ordinary printers use A4Small. Margins come from Padding in the order left, top,
@@ -602,7 +602,7 @@ Public Class PrintInvoice
                     aPageSetUp.Margins.Bottom = Padding(3)
                 End If
                 PrDoc.DefaultPageSettings = aPageSetUp
-            Case 2
+            Case CirMod.ePrinttype.slip
                 PrDoc.OriginAtMargins = False
                 Dim apage As New Printing.PageSettings
                 apage.Landscape = False
