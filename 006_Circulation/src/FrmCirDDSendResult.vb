@@ -302,12 +302,12 @@ Public Class FrmCirDDSendResult
                     Exit Sub
                 Else
                     objread.DDREQGRPSUMPAY = CType(txtcost.Text.Trim(), Double)
-                    objread.DDREQGRPPAYTYPE = If(rbtCash.Checked, 1, 2)
+                    objread.DDREQGRPPAYTYPE = If(rbtCash.Checked, RequestGroup.paytype.PAIDCASH, RequestGroup.paytype.PAIDDEPOSITE)
                     If objread.DDREQGRPPAYDATE = "" Then
                         objread.DDREQGRPPAYDATE = CirMod.Todate
                         objread.DDREQGRPPAYTIME = CirMod.Totime
                     End If
-                    If objread.DDREQGRPPAYTYPE = 2 Then
+                    If objread.DDREQGRPPAYTYPE = RequestGroup.paytype.PAIDDEPOSITE Then
                         rPatronid = True
                         Dim objPatron As New CirPatron(objread.DDREQGRPUSERID, True)
                         '---- เช็คยอดเงินประกัน พร้อมทั้งเติมเงิน ----
@@ -432,7 +432,7 @@ Public Class FrmCirDDSendResult
                 End If
 
                 Select Case CType(dt.Rows(0)("ddreqgrppaytype"), Integer) 'ประเภทการชำระ
-                    Case 1 'เงินสด
+                    Case RequestGroup.paytype.PAIDCASH 'เงินสด
                         rbtCash.Checked = True
                         rbtdeposit.Checked = False
                         txtpayStatus.Text = getMessage("ชำระแล้ว") '"ชำระแล้ว"
@@ -440,7 +440,7 @@ Public Class FrmCirDDSendResult
                         rbtCash.Enabled = False
                         rbtdeposit.Enabled = False
                         btnPay.Enabled = False
-                    Case 2 'มัดจำ
+                    Case RequestGroup.paytype.PAIDDEPOSITE 'มัดจำ
                         rbtCash.Checked = False
                         rbtdeposit.Checked = True
                         txtpayStatus.Text = getMessage("ชำระแล้ว") '"ชำระแล้ว"
