@@ -58,14 +58,14 @@ Public Class FrmCirEditHold
         HoldType = HoldType
 
         Select Case HoldType
-            Case 1
+            Case eHoldtype.BibHold
                 lbBarcode.Text = getMessage("เลขบรรณานุกรม")
                 ' BibID is assigned only here, and ReadBookBib queries by it.
                 BibID = ItemID
                 Queue = Queue
                 lbDateGetBook.Show()
                 txtDateGetBook.Show()
-            Case 0
+            Case eHoldtype.itemHold
 
                 lbBarcode.Text = getMessage("รหัสทรัพยากร")
                 ItemID = ItemID
@@ -93,12 +93,12 @@ Public Class FrmCirEditHold
         txtDateToday.Text = dateserver.ToString("dd MMM yyyy", System.Threading.Thread.CurrentThread.CurrentUICulture)
 
         Select Case HoldType
-            Case 0
+            Case eHoldtype.itemHold
                 Readbook()
                 ' The first estimate uses the current queue position, so Queue must hold an
                 ' integer for item holds.
                 CheckQueItem(CInt(Queue))
-            Case 1
+            Case eHoldtype.BibHold
                 ReadBookBib()
                 CheckQueBib()
 
@@ -254,9 +254,9 @@ Public Class FrmCirEditHold
         Dim queueNo As Integer
         If Not Integer.TryParse(txtQueueNew.Text, queueNo) Then Exit Sub
         Select Case HoldType
-            Case 0
+            Case eHoldtype.itemHold
                 CheckQueItem(queueNo)
-            Case 1
+            Case eHoldtype.BibHold
                 CheckQueBib()
 
         End Select

@@ -509,7 +509,7 @@ Partial Public Class FrmCirHold
 
         If colname = dgvItemHoldLst.Columns.Item("ColitemholdLstEditQueue").Name Then
             'แก้ไขคิว
-            Dim edit = New FrmCirEditHold(0, itemid, queueno)
+            Dim edit = New FrmCirEditHold(FrmCirEditHold.eHoldtype.itemHold, itemid, queueno)
             If edit.ShowDialog() = DialogResult.OK Then
                 Dim queueNew = edit.QueueNew
                 Dim edatefrom = edit.afterDate

@@ -85,7 +85,7 @@ Partial Public Class FrmCirHold
                         MessageBox.Show(getMessage("ไม่อนุญาตให้แก้ไขคิวรับรายการชื่อ") & Title.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Continue For
                     End If
-                    Using frmEditQ As New FrmCirEditHold(0, rCoppybID, oldqueue)
+                    Using frmEditQ As New FrmCirEditHold(FrmCirEditHold.eHoldtype.itemHold, rCoppybID, oldqueue)
                     ' Cancel leaves the whole handler, so later checked rows are not offered and
                     ' the list is not reloaded. Retry only shows a message and moves on to the
                     ' next checked row without reopening the dialog.
