@@ -654,7 +654,7 @@ Public Class FrmCirWarningRfine
     ''' CIRWARNRFINE from the registry on every run.
     ''' </summary>
     Private Sub tsbsetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbsetting.Click
-        Dim frm As New FrmCirWarningsetting(2)
+        Dim frm As New FrmCirWarningsetting(FrmCirWarningsetting.Pathfiletype.Fine)
         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
             warningpath = frm.Pathfile
         End If

@@ -75,7 +75,7 @@ Public NotInheritable Class FrmDash
             Case 2, 3 : kind = GetType(FrmCirShowItemHold) : open = Function() New FrmCirShowItemHold
             Case 4 : kind = GetType(FrmCirRequestedWaitingtransit) : open = Function() New FrmCirRequestedWaitingtransit
             Case 5 : kind = GetType(FrmCirWaitingReceive) : open = Function() New FrmCirWaitingReceive
-            Case 6 : kind = GetType(FrmCirJustreturn) : open = Function() New FrmCirJustreturn(0)
+            Case 6 : kind = GetType(FrmCirJustreturn) : open = Function() New FrmCirJustreturn(FrmCirJustreturn.processType.Hold)
             Case Else : Exit Sub
         End Select
         Dim frm = BelsaVik.PublicVar.MainForm.MdiChildren.FirstOrDefault(Function(c) c.GetType() Is kind)

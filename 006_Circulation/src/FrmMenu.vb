@@ -301,7 +301,7 @@ Public Class FrmMenu
             Case "mnuJustreturn"
                 Dim fChk = (From fm In BelsaVik.PublicVar.MainForm.MdiChildren Where (TypeOf (fm) Is FrmCirJustreturn)).FirstOrDefault
                 If fChk Is Nothing Then
-                    Dim frmjuststReturn = New FrmCirJustreturn(0)
+                    Dim frmjuststReturn = New FrmCirJustreturn(FrmCirJustreturn.processType.Hold)
                     frmjuststReturn.MdiParent = BelsaVik.PublicVar.MainForm
                     frmjuststReturn.WindowState = FormWindowState.Maximized
                     frmjuststReturn.Show()
@@ -470,7 +470,7 @@ Public Class FrmMenu
             Case "mnuRDwaitonshelf"
                 Dim fChk = (From fm In BelsaVik.PublicVar.MainForm.MdiChildren Where (TypeOf (fm) Is FrmCirJustreturn)).FirstOrDefault()
                 If fChk Is Nothing Then
-                    Dim f As New FrmCirJustreturn(1)
+                    Dim f As New FrmCirJustreturn(FrmCirJustreturn.processType.NDD)
                     f.MdiParent = BelsaVik.PublicVar.MainForm
                     f.WindowState = FormWindowState.Maximized
                     f.Show()
