@@ -689,7 +689,7 @@ Public NotInheritable Class FrmExportMarc
     End Sub
 
     Private Sub cmbReview_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbReview.SelectedIndexChanged
-        Dim row = CType(CType(cmbReview.SelectedItem, DataRowView).Row, DataRow)
+        Dim row = CType(cmbReview.SelectedItem, DataRowView).Row
         ' Header names are split on the same ChrW(18) separator as the record rows, so the index
         ' picked in cmbHeader is the column index.
         Dim listheader As String() = row("rvfheader").ToString.Split(ChrW(18))
