@@ -208,7 +208,7 @@ Public Class CirUtil
     ''' </summary>
     Public Shared Function CheckDigitOnly(ByVal index As Integer) As Boolean
         Select Case index
-            Case Asc("0") To Asc("9"), 8, 13
+            Case Asc("0") To Asc("9"), vbKeyBack, vbKeyReturn
                 Return False
             Case 46
                 Return False

@@ -538,7 +538,7 @@ Public Class FrmCirDD
     ''' </summary>
     Function CheckDigitOnly(ByVal index As Integer) As Boolean
         Select Case index
-            Case 48 To 57, 8, 13, 46 '0-9, backspace, enter, dot 
+            Case 48 To 57, vbKeyBack, vbKeyReturn, 46 '0-9, backspace, enter, dot 
             Case Else
                 Return True
         End Select

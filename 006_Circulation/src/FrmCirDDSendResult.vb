@@ -246,7 +246,7 @@ Public Class FrmCirDDSendResult
         Select Case index
             Case 48 To 57
                 Return False
-            Case 8, 13
+            Case vbKeyBack, vbKeyReturn
                 Return False
             Case 46 ' Si quieres permitir el punto.
                 Return False

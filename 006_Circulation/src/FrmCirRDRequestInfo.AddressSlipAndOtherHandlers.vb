@@ -320,7 +320,7 @@ Partial Public Class FrmCirRDRequestInfo
             ' period.
             Case 48 To 57
                 Return False
-            Case 8, 13, 46
+            Case vbKeyBack, vbKeyReturn, 46
                 Return False
             Case Else
                 Return True
