@@ -583,7 +583,7 @@ Public Class FrmCirWarningRfine
         Select Case index
             Case 48 To 57
                 Return False
-            Case 8, 13
+            Case vbKeyBack, vbKeyReturn
                 Return False
             Case 46
                 Return False
