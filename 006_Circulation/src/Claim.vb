@@ -209,13 +209,13 @@ Public Class Claim
                     oraTran.Commit()
                 Catch ex As Exception
                     oraTran.Rollback()
-                    MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", 0, 6, "1") & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", FormID, 6, "1") & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Return False
                 Finally
                     .CloseConn()
                 End Try
             Else
-                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", 0, 6, "2") & vbCrLf & db.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "03", FormID, 6, "2") & vbCrLf & db.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Return False
             End If
         End With
