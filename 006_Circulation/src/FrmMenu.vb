@@ -295,7 +295,7 @@ Public Class FrmMenu
                     fChk.Refresh()
                     fChk.Select()
                 End If
-            ' FrmCirJustreturn is also opened by mnuRDwaitonshelf with argument 1. The lookup
+            ' FrmCirJustreturn is also opened by mnuRDwaitonshelf with processType.NDD. The lookup
             ' ignores the argument, so whichever entry opens it first decides the instance the
             ' other entry brings forward.
             Case "mnuJustreturn"
@@ -465,8 +465,8 @@ Public Class FrmMenu
                     fChk.Refresh()
                     fChk.Select()
                 End If
-            ' If FrmCirJustreturn is already open from mnuJustreturn with argument 0, that window
-            ' is brought forward instead of a new one with argument 1.
+            ' If FrmCirJustreturn is already open from mnuJustreturn with processType.Hold, that window
+            ' is brought forward instead of a new one with processType.NDD.
             Case "mnuRDwaitonshelf"
                 Dim fChk = (From fm In BelsaVik.PublicVar.MainForm.MdiChildren Where (TypeOf (fm) Is FrmCirJustreturn)).FirstOrDefault()
                 If fChk Is Nothing Then
