@@ -62,7 +62,7 @@ Public NotInheritable Class FrmZoneControl
     ''' <param name="zids">ค่าไอดีโซนพื้นที่</param>
     ''' <remarks>zids:vtczoneid, value:vtczonename</remarks>
     Private Function deleteZone(zids As List(Of KeyValuePair(Of String, String))) As Boolean
-        Dim log As Boolean = False
+        Dim deleted As Boolean = False
         Dim db As New DbExecute
         Dim query As String = ""
         Dim check As Integer = 0
@@ -136,10 +136,10 @@ Public NotInheritable Class FrmZoneControl
                 db.Execute(query, New SQLParam(":vtczoneid", dk.Key))
             Next
             MessageBox.Show("ลบรายการเรียบร้อยแล้ว", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            log = True
+            deleted = True
         End If
 
-        Return log
+        Return deleted
     End Function
 
     Private Sub cmbLocation_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbLocation.SelectedIndexChanged
