@@ -968,7 +968,7 @@ Public Class Fine
         cpay = Nothing
         cpay.cirid = cfine.cirid
         cpay.startmoney = cfine.startmoney
-        cpay.Transactype = 0
+        cpay.Transactype = eTransactype.Save
         cpay.Fintype = cfine.Fintype
         cpay.realPay = 0
         cpay.Note = note
