@@ -13,9 +13,9 @@ Partial Public Class FrmCirRDRequestInfo
         ' which is unpaid.
         If CDbl(valuedebt) > 0 Then
             lbPaymentstatus.Text = "ค้างชำระ"
-        ElseIf CDbl(If(txttotalcost.Text = "", 0, CDbl(txttotalcost.Text))) = 0 Then
+        ElseIf If(txttotalcost.Text = "", 0, CDbl(txttotalcost.Text)) = 0 Then
             lbPaymentstatus.Text = ""
-        ElseIf CDbl(If(txttotalcost.Text = "", 0, CDbl(txttotalcost.Text))) > 0 AndAlso CDbl(valuedebt) = 0 Then
+        ElseIf If(txttotalcost.Text = "", 0, CDbl(txttotalcost.Text)) > 0 AndAlso CDbl(valuedebt) = 0 Then
             lbPaymentstatus.Text = "ชำระแล้ว"
         Else
             lbPaymentstatus.Text = $"ชำระไว้เกิน {-CDbl(valuedebt):n2} บาท"
