@@ -20,8 +20,8 @@ Partial Public Class UscMARCHoldEditor
             "(select templateid from lib_templatedefault where templatetype=:type2 and officerid=:officerid) b on a.templateid=b.templateid " &
             "order by decode(b.templateid, null, '1', '0')||lower(a.templatename)"
         Dim type As String = CInt(TemplateType.Holding).ToString
-        templates = New DbExecute().GetRows(sql, New SQLParam(":type1", type), New SQLParam(":ownerid", CStr(Member.Users.UserID)),
-                                            New SQLParam(":type2", type), New SQLParam(":officerid", CStr(Member.Users.UserID)))
+        templates = New DbExecute().GetRows(sql, New SQLParam(":type1", type), New SQLParam(":ownerid", Member.Users.UserID),
+                                            New SQLParam(":type2", type), New SQLParam(":officerid", Member.Users.UserID))
         defaultTemplate = ""
         If templates IsNot Nothing AndAlso templates.Rows.Count > 0 Then defaultTemplate = templates.Rows(0)("templateid").ToString
     End Sub
