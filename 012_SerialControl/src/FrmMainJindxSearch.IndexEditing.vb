@@ -219,13 +219,13 @@ Partial Public Class FrmMainJindxSearch
                     Comm.ExecuteNonQuery()
                     db.CloseConn()
 
-                    Dim SrlIdx As SRLIndex = New SRLIndex(5)
+                    Dim SrlIdx As SRLIndex = New SRLIndex(SrlIndexType.Article)
                     SrlIdx.removeIdx(Jid)
                     SrlIdx.addIdx(Jid)
                     ' Solr is updated only when it is enabled. The database rows are already gone
                     ' at this point.
                     If solr.UseSolr Then solr.RemoveIndex(Jid, True)
-                    Fc.saveHistory(Jid, 17)
+                    Fc.saveHistory(Jid, BelsaVik.Biblio.ActivityLog1.ลบบทความ_สารสังเขปบทความ)
                     MessageBox.Show(getMessage("ลบรายการบทความเรียบร้อยแล้ว", "", MessageBoxButtons.OK, MessageBoxIcon.Information))
                 End If
                 ' Leaves before DisplayResult. In this case the list is refreshed by DelIdx
@@ -263,11 +263,11 @@ Partial Public Class FrmMainJindxSearch
                     Comm.ExecuteNonQuery()
                     db.CloseConn()
 
-                    Dim SrlIdx As SRLIndex = New SRLIndex(5)
+                    Dim SrlIdx As SRLIndex = New SRLIndex(SrlIndexType.Article)
                     SrlIdx.removeIdx(Jid)
                     SrlIdx.addIdx(Jid)
                     If solr.UseSolr Then solr.RemoveIndex(Jid, True)
-                    Fc.saveHistory(Jid, 17)
+                    Fc.saveHistory(Jid, BelsaVik.Biblio.ActivityLog1.ลบบทความ_สารสังเขปบทความ)
                     MessageBox.Show(getMessage("ลบรายการบทความออกเรียบร้อยแล้ว", "", MessageBoxButtons.OK, MessageBoxIcon.Information))
                     ' The open editor is taken off the tab, since it would show an article that no
                     ' longer exists.
