@@ -286,7 +286,7 @@ Public Class FrmShowArticles
                         mySrlIndex.removeIdx(art.Key)
                         mySrlIndex.addIdx(art.Key)
 
-                        FC.saveHistory(art.Key, 17)
+                        FC.saveHistory(art.Key, BelsaVik.Biblio.ActivityLog1.ลบบทความ_สารสังเขปบทความ)
                         'update สถานะถ้าบทความใน Checkin ถูกลบออกหมดแล้ว
                         Dim _Cnt As Integer = 0
                         ' The count must come after this article's lib_srljmarcindex rows are
