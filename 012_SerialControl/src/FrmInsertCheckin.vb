@@ -793,13 +793,13 @@ Public Class FrmInsertCheckin
         ' statuses store empty text there.
         Select Case cmbStatus.SelectedIndex
             Case 0
-                stat = 28
+                stat = CheckInStatus._regExpect
             Case 1
-                stat = 29
+                stat = CheckInStatus._regGet
                 ReaDate = "28," & Format(dtpExp.Value, "yyyyMMdd")
                 ReaDate2 = Format(dtpExp.Value, "yyyyMMdd")
             Case Else
-                stat = 30
+                stat = CheckInStatus._regNotGet
         End Select
 
 
@@ -883,7 +883,7 @@ Public Class FrmInsertCheckin
 
         ' Only status 29 (combo index 1) gets a row in lib_srlcheckinitem, with empty itemid and
         ' jmarcid.
-        If stat = 29 Then
+        If stat = CheckInStatus._regGet Then
             strSQL = "insert into lib_srlcheckinitem(checkinid, itemid, jmarcid) values(" & CheckID & ",'','')"
             db.OpenConn()
             Comm = New OracleCommand(strSQL, db.Conn)
