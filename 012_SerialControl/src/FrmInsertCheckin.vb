@@ -584,7 +584,7 @@ Public Class FrmInsertCheckin
         If txtC2V.Text <> "" Then
             If lblC2L.Text = "(month)" Then
                 Dim Strs As String
-                Strs = CStr(txtC2V.Text)
+                Strs = txtC2V.Text
                 Dim pattern As System.Text.RegularExpressions.Regex = New System.Text.RegularExpressions.Regex("^(0[1-9]|1[012])$")
                 ' VB's And binds tighter than Or, so this reads (length <> 2 And contains "-") Or
                 ' contains "/". For example, "01-03" and "1/2" are split into parts. "01" is
@@ -619,7 +619,7 @@ Public Class FrmInsertCheckin
             End If
             If lblC2L.Text = "(season)" Then
                 Dim Strs As String
-                Strs = CStr(txtC2V.Text)
+                Strs = txtC2V.Text
                 ' Each part passes if it contains 21 to 24, or 02.
                 Dim pattern As System.Text.RegularExpressions.Regex = New System.Text.RegularExpressions.Regex("0[2]|(2[1-4])")
                 If Strs.Length <> 2 And Strs.Contains("-") Or Strs.Contains("/") Then
@@ -650,7 +650,7 @@ Public Class FrmInsertCheckin
             If lblC2L.Text = "(quarter)" Then
                 Dim splitkey As String
                 Dim values() As String
-                splitkey = CStr(txtC2V.Text)
+                splitkey = txtC2V.Text
                 values = splitkey.Split("-/".ToCharArray())
                 If values(0) <> "" Then
                     Dim i As Integer
@@ -986,7 +986,7 @@ Public Class FrmInsertCheckin
     Private Sub txtC1V_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtC1V.LostFocus
         If lblC1L.Text = "(year)" And txtC1V.Text <> "" Then
             Dim Strs As String
-            Strs = CStr(txtC1V.Text)
+            Strs = txtC1V.Text
             Dim pattern As System.Text.RegularExpressions.Regex = New System.Text.RegularExpressions.Regex("[0-9][0-9][0-9][0-9]")
 
             Dim values() As String = Strs.Split("-/".ToCharArray())
@@ -1028,7 +1028,7 @@ Public Class FrmInsertCheckin
     Private Sub txtC2V_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtC2V.LostFocus
         If lblC2L.Text = "(month)" And txtC2V.Text <> "" Then
             Dim Strs As String
-            Strs = CStr(txtC2V.Text)
+            Strs = txtC2V.Text
             Dim pattern As System.Text.RegularExpressions.Regex = New System.Text.RegularExpressions.Regex("^(0[1-9]|1[012])$")
 
             Dim values() As String = Strs.Split("-/".ToCharArray())
@@ -1046,7 +1046,7 @@ Public Class FrmInsertCheckin
         End If
         If lblC2L.Text = "(season)" And txtC2V.Text <> "" Then
             Dim Strs As String
-            Strs = CStr(txtC2V.Text)
+            Strs = txtC2V.Text
             Dim pattern As System.Text.RegularExpressions.Regex = New System.Text.RegularExpressions.Regex("0[2]|(2[1-4])")
 
             Dim values() As String = Strs.Split("-/".ToCharArray())
@@ -1064,7 +1064,7 @@ Public Class FrmInsertCheckin
         End If
         If lblC2L.Text = "(quarter)" And txtC2V.Text <> "" Then
             Dim splitkey As String
-            splitkey = CStr(txtC2V.Text)
+            splitkey = txtC2V.Text
             Dim values() As String = splitkey.Split("-/".ToCharArray())
             If values(0) <> "" Then
                 Dim i As Integer
@@ -1109,7 +1109,7 @@ Public Class FrmInsertCheckin
     Private Sub txtC3V_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtC3V.LostFocus
         If lblC3L.Text = "(day)" And txtC3V.Text <> "" Then
             Dim Strs As String
-            Strs = CStr(txtC3V.Text)
+            Strs = txtC3V.Text
 
             Dim values() As String = Strs.Split("-/".ToCharArray())
             If values(0) <> "" Then
