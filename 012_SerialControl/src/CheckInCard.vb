@@ -169,7 +169,6 @@ Public Class CheckInCard
     ''' written the old cycle's last issue back to the holding. True when the new issues were saved.
     ''' </summary>
     Public Function createCIC(ByVal holdingID As String, ByVal tagline As String, ByVal mode As SerialMode) As Boolean
-        Dim pattern As String = Fc.SearchSubfield(holdingID, tagline)(2)
-        Return New SRLCreateCheckin_1(holdingID, CInt(tagline), FreqType(pattern), mode).Created
+        Return New SRLCreateCheckin_1(holdingID, CInt(tagline), FreqType(Fc.SearchSubfield(holdingID, tagline)(2)), mode).Created
     End Function
 End Class
