@@ -275,9 +275,9 @@ Public Class FrmBindCheckin
                     DR.Read()
                     check = DR.Item("indexingflag").ToString
                     If check <> "0" Then
-                        statusCode = 43
+                        statusCode = JMarcStatus._regDelete
                     Else
-                        statusCode = 56
+                        statusCode = JMarcStatus._regSuppressed
                     End If
 
                     ExtSQL.CloseConn()

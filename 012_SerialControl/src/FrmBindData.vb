@@ -304,9 +304,9 @@ Public Class FrmBindData
                     DR = Comm.ExecuteReader
                     DR.Read()
                     If DR("indexingflag").ToString <> "0" Then
-                        isidx = 43
+                        isidx = JMarcStatus._regDelete
                     Else
-                        isidx = 56
+                        isidx = JMarcStatus._regSuppressed
                     End If
                     db.CloseConn()
 

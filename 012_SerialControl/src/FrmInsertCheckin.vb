@@ -808,7 +808,7 @@ Public Class FrmInsertCheckin
         Select Case Type
             Case AddType.Index, AddType.Copy
 
-                idx = 56
+                idx = JMarcStatus._regSuppressed
             Case Else
                 strSQL = "select indexingflag from lib_srlmarcholding where holdingid=:hold"
 
@@ -822,9 +822,9 @@ Public Class FrmInsertCheckin
                 Dim index As String = DR("indexingflag").ToString
 
                 If index = "0" Then
-                    idx = 56
+                    idx = JMarcStatus._regSuppressed
                 Else
-                    idx = 43
+                    idx = JMarcStatus._regDelete
                 End If
 
                 db.CloseConn()

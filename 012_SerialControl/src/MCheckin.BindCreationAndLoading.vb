@@ -240,9 +240,9 @@ Partial Public Class MCheckin
                 Dim CheckStatus As Integer
                 ' indexingflag "0" gives idxfinishstatus 56, and any other value gives 43.
                 If IdxFlag = "0" Then
-                    CheckStatus = 56
+                    CheckStatus = JMarcStatus._regSuppressed
                 Else
-                    CheckStatus = 43
+                    CheckStatus = JMarcStatus._regDelete
                 End If
 
                 DR.Close()
