@@ -137,7 +137,7 @@ Partial Public Class libAnalyze
         ' When any ISBN or ISSN is present, the title and author check is skipped, even if no
         ' standard number matches.
         If bibElement.Isbn.Count > 0 OrElse bibElement.Issn.Count > 0 Then
-            If recType = 0 AndAlso bibElement.Isbn.Count > 0 Then
+            If recType = RecordType.Master AndAlso bibElement.Isbn.Count > 0 Then
                 '4.2) ตรวจเลขมาตรฐาน + ที่พิมพ์
                 For Each _tisbn As IsnFormat In bibElement.Isbn
                     ' With an empty publication list the inner loop never runs, so a non-serial
@@ -160,12 +160,12 @@ Partial Public Class libAnalyze
                             Exit For
                         End If
                     Next
-                    If recType <> 0 Then Exit For
+                    If recType <> RecordType.Master Then Exit For
                 Next
 
             End If
 
-            If recType = 0 AndAlso bibElement.Issn.Count > 0 Then
+            If recType = RecordType.Master AndAlso bibElement.Issn.Count > 0 Then
                 For Each _tissn As IsnFormat In bibElement.Issn
                     Dim _pubLst = bibElement.Publication
                     If _matType = MaterialType.Serial Then _pubLst = {""}.ToList
@@ -180,7 +180,7 @@ Partial Public Class libAnalyze
                             Exit For
                         End If
                     Next
-                    If recType <> 0 Then Exit For
+                    If recType <> RecordType.Master Then Exit For
                 Next
             End If
         Else
