@@ -106,8 +106,7 @@ Public Class FrmManageCate
         ' A query error or a missing parameter row closes the dialog and leaves picPath and the
         ' credentials unset.
         If dt Is Nothing Then
-            Dim oExe As DbExecute = oExecute
-            Select Case oExe.GetError
+            Select Case oExecute.GetError
                 Case Is <> ""
                     Me.Close()
                     Exit Sub
