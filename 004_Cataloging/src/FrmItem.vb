@@ -958,7 +958,7 @@ Public NotInheritable Class FrmItem
             End Try
 
             '++ save item history
-            saveItemHistory(_itemid, If(_mode = OpenMode.Insert, 5, 6))
+            saveItemHistory(_itemid, If(_mode = OpenMode.Insert, ItemMode.Add, ItemMode.Edit))
 
             e.Window.Message = "Save a index ..."
             UpdateIndex(_bibid)
