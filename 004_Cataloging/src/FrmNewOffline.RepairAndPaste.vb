@@ -204,7 +204,7 @@ Partial Public NotInheritable Class FrmNewOffline
                     End If
             End Select
             If Not Clipboard.ContainsText Then
-                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", 7, 13, "1") & vbCrLf & getMessage("ไม่มีข้อมูลระเบียนที่คัดลอกมา"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", formID, 13, "1") & vbCrLf & getMessage("ไม่มีข้อมูลระเบียนที่คัดลอกมา"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If
             tmpData = Clipboard.GetText
@@ -227,7 +227,7 @@ Partial Public NotInheritable Class FrmNewOffline
                     End If
                 Next
                 If Not found Then
-                    MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", 7, 13, "2") & vbCrLf & getMessage("ระบบไม่รองรับรูปแบบรายการที่คัดลอกมา"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", formID, 13, "2") & vbCrLf & getMessage("ระบบไม่รองรับรูปแบบรายการที่คัดลอกมา"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Exit Sub
                 End If
                 Dim found008 As Boolean = False
@@ -365,7 +365,7 @@ Partial Public NotInheritable Class FrmNewOffline
                         ' A _patternList key with no branch here shows this warning once for every
                         ' row.
                         Case Else
-                            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", 7, 13, "3") & vbCrLf & getMessage("ระบบไม่รองรับรูปแบบรายการที่คัดลอกมา"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", formID, 13, "3") & vbCrLf & getMessage("ระบบไม่รองรับรูปแบบรายการที่คัดลอกมา"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     End Select
                 Next
                 If Not found008 Then
@@ -375,7 +375,7 @@ Partial Public NotInheritable Class FrmNewOffline
                 Exit Sub
             End If
         Catch ex As Exception
-            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", 7, 13, "4") & vbCrLf & getMessage("ระบบไม่รองรับรูปแบบรายการที่คัดลอกมา"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", formID, 13, "4") & vbCrLf & getMessage("ระบบไม่รองรับรูปแบบรายการที่คัดลอกมา"), "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
     ''' <summary>

@@ -89,7 +89,7 @@ Partial Public Class FrmNewOffline
                 End If
             Next
         Catch ex As Exception
-            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", 7, 3, "1") & ControlChars.NewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", formID, 3, "1") & ControlChars.NewLine & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
 
     End Sub
@@ -137,7 +137,7 @@ Partial Public Class FrmNewOffline
     Private Sub AddTag(ByVal tagid As String, ByVal ind1 As String, ByVal ind2 As String, ByVal data As String)
         '' Exception Condition
         If Not IsNumeric(tagid) Or Not Len(tagid) = 3 Then
-            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", 7, 5, "1") & ControlChars.NewLine & "เขตข้อมูลต้องเป็นตัวเลขเท่านั้น", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", formID, 5, "1") & ControlChars.NewLine & "เขตข้อมูลต้องเป็นตัวเลขเท่านั้น", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
 
@@ -145,7 +145,7 @@ Partial Public Class FrmNewOffline
         If Not isRepeatableTag(tagid) Then
             ' -1 means no row is excluded from the search.
             If isContainTag(tagid, -1) Then
-                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", 7, 5, "2") & ControlChars.NewLine & getMessage("เขตข้อมูล {0} ไม่สามารถซ้ำได้", tagid), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", formID, 5, "2") & ControlChars.NewLine & getMessage("เขตข้อมูล {0} ไม่สามารถซ้ำได้", tagid), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
         End If
@@ -154,7 +154,7 @@ Partial Public Class FrmNewOffline
         If Mid(tagid, 1, 1) = "1" Then
             ' Any existing 1xx row blocks adding another 1xx.
             If isMainEntryRepeat() Then
-                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", 7, 5, "3") & ControlChars.NewLine & "ไม่อนุญาตให้เขตข้อมูล 1xx มีมากกว่าหนึ่งได้", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", formID, 5, "3") & ControlChars.NewLine & "ไม่อนุญาตให้เขตข้อมูล 1xx มีมากกว่าหนึ่งได้", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
         End If
@@ -163,7 +163,7 @@ Partial Public Class FrmNewOffline
         If tagid = "130" Or tagid = "240" Then
             ' If either 130 or 240 is already present, neither can be added.
             If isSeriesRepeat() Then
-                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", 7, 5, "4") & ControlChars.NewLine & "เขตข้อมูล 130 และ 240 มีได้ อย่างใดอย่างหนึ่ง", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", formID, 5, "4") & ControlChars.NewLine & "เขตข้อมูล 130 และ 240 มีได้ อย่างใดอย่างหนึ่ง", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
         End If
@@ -232,7 +232,7 @@ Partial Public Class FrmNewOffline
                 Next
                 If missingTags.Count > 0 Then
                     e.Result = "ไม่พบข้อมูลในเขตข้อมูล " & String.Join(", ", missingTags)
-                    MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", 1, 7, 9, "1") & ControlChars.NewLine & e.Result.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", 1, formID, 9, "1") & ControlChars.NewLine & e.Result.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Exit Sub
                 End If
             End If
@@ -246,7 +246,7 @@ Partial Public Class FrmNewOffline
         ' A non-empty strUpdateSQL is treated as an error message, and no file is written.
         If strUpdateSQL <> "" Then
             e.Result = strUpdateSQL
-            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", 1, 7, 9, "2") & ControlChars.NewLine & e.Result.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", 1, formID, 9, "2") & ControlChars.NewLine & e.Result.ToString, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Else
 
             '' Update Progress Bar Value 90%
@@ -364,7 +364,7 @@ Partial Public Class FrmNewOffline
         ' With no parameter rows, the early exit leaves the local tag, organisation code and
         ' subfield code all Nothing.
         If mngFile.Data.Parameter.Rows.Count = 0 Then
-            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", 7, 11, "1") & ControlChars.NewLine & "ไม่สามารถเปิดเอกสารประกอบการทำงานได้", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", formID, 11, "1") & ControlChars.NewLine & "ไม่สามารถเปิดเอกสารประกอบการทำงานได้", "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
 
@@ -386,7 +386,7 @@ Partial Public Class FrmNewOffline
     Private Function Verify(ByVal tag As String, ByVal ind1 As String, ByVal ind2 As String, ByVal data As String) As Boolean
         '' Check Tag is define in system
         If Not mngFile.Data.BibTag.Any(Function(o) o.BIB_TAG = tag) Then
-            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", 7, 12, "1") & ControlChars.NewLine & getMessage("เขตข้อมูล {0} ไม่ได้กำหนดให้ใช้ในระบบ", tag), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", formID, 12, "1") & ControlChars.NewLine & getMessage("เขตข้อมูล {0} ไม่ได้กำหนดให้ใช้ในระบบ", tag), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return False
         End If
 
@@ -397,13 +397,13 @@ Partial Public Class FrmNewOffline
         '' Check Indicator is define in system
         If Not ind1.Trim = "" AndAlso Not ind1 = "#" Then
             If Not mngFile.Data.BibIndicator.Any(Function(o) o.BIB_TAG = tag AndAlso o.IND_LOC = 1 AndAlso o.IND_CODE = ind1) Then
-                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", 7, 12, "2") & ControlChars.NewLine & getMessage("indicator ตำแหน่งที่ 1 ในขตข้อมูล {0} ไม่ถูกต้อง", tag), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", formID, 12, "2") & ControlChars.NewLine & getMessage("indicator ตำแหน่งที่ 1 ในขตข้อมูล {0} ไม่ถูกต้อง", tag), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return False
             End If
         End If
         If Not ind2.Trim = "" AndAlso Not ind2 = "#" Then
             If Not mngFile.Data.BibIndicator.Any(Function(o) o.BIB_TAG = tag AndAlso o.IND_LOC = 2 AndAlso o.IND_CODE = ind2) Then
-                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", 7, 12, "3") & ControlChars.NewLine & getMessage("indicator ตำแหน่งที่ 2 ในขตข้อมูล {0} ไม่ถูกต้อง", tag), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", formID, 12, "3") & ControlChars.NewLine & getMessage("indicator ตำแหน่งที่ 2 ในขตข้อมูล {0} ไม่ถูกต้อง", tag), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return False
             End If
         End If
@@ -416,19 +416,19 @@ Partial Public Class FrmNewOffline
         For Each subf In strDisp.Split(Chr(31))
             If subf.Trim.Length = 0 OrElse subf.StartsWith(_subfieldCode) Then Continue For
             If subf.Substring(0, 1).Trim.Length = 0 Then
-                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", 7, 12, "5") & ControlChars.NewLine & getMessage("เขตข้อมูลย่อย {0} ในเขตข้อมูล {1} เป็นค่าว่าง", subf.Substring(0, 1), tag), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", formID, 12, "5") & ControlChars.NewLine & getMessage("เขตข้อมูลย่อย {0} ในเขตข้อมูล {1} เป็นค่าว่าง", subf.Substring(0, 1), tag), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return False
             End If
             Dim ptr As CatData.BibSubfieldRow = mngFile.Data.BibSubfield.FirstOrDefault(Function(o) o.BIB_TAG = tag AndAlso o.Subfield = subf.Substring(0, 1))
             If ptr Is Nothing Then
-                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", 7, 12, "6") & ControlChars.NewLine & getMessage("เขตข้อมูลย่อย {0} ในเขตข้อมูล {1} ไม่ได้กำหนดให้ใช้ในระบบ", subf.Substring(0, 1), tag), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", formID, 12, "6") & ControlChars.NewLine & getMessage("เขตข้อมูลย่อย {0} ในเขตข้อมูล {1} ไม่ได้กำหนดให้ใช้ในระบบ", subf.Substring(0, 1), tag), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return False
             Else
                 ' Only non-repeatable codes are recorded, so repeatable codes can appear any
                 ' number of times.
                 If Not ptr.Repeatable Then
                     If lstSubfields.Contains(ptr.Subfield) Then
-                        MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", 7, 12, "7") & ControlChars.NewLine & getMessage("เขตข้อมูลย่อย {0} ในเขตข้อมูล {1} ไม่สามารถซ้ำได้", ptr.Subfield, tag), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "02", formID, 12, "7") & ControlChars.NewLine & getMessage("เขตข้อมูลย่อย {0} ในเขตข้อมูล {1} ไม่สามารถซ้ำได้", ptr.Subfield, tag), "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Return False
                     End If
                     lstSubfields.Add(ptr.Subfield)
