@@ -975,10 +975,10 @@ Public Class FrmCardLot
         If UCase(PressKey) = "T" Then
             KeyStr = "0000041e" 'Thai
             ' Flag 1 is KLF_ACTIVATE, so the loaded layout becomes the active one.
-            KeyId = LoadKeyboardLayout(KeyStr, 1)
+            KeyId = LoadKeyboardLayout(KeyStr, KLF_ACTIVATE)
         Else
             KeyStr = "00000409" 'US
-            KeyId = LoadKeyboardLayout(KeyStr, 1)
+            KeyId = LoadKeyboardLayout(KeyStr, KLF_ACTIVATE)
         End If
     End Sub
     ''' <summary>

@@ -476,11 +476,11 @@ Public Class FrmCardPreview
         'ภาษาไทย
         If UCase(PressKey) = "T" Then
             lId = "0000041e"
-            r = PtMod.LoadKeyboardLayout(lId, 1)
+            r = PtMod.LoadKeyboardLayout(lId, PtMod.KLF_ACTIVATE)
         Else
             'ภาษาอังกฤษ
             lId = "00000409"
-            r = PtMod.LoadKeyboardLayout(lId, 1)
+            r = PtMod.LoadKeyboardLayout(lId, PtMod.KLF_ACTIVATE)
         End If
     End Sub
 

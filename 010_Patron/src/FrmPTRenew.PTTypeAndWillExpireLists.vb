@@ -300,10 +300,10 @@ Partial Public Class FrmPTRenew
         Dim iTmp As Integer
         If UCase(PressKey) = "T" Then
             sTmp = "0000041e" '//ไทย
-            iTmp = LoadKeyboardLayout(sTmp, 1)
+            iTmp = LoadKeyboardLayout(sTmp, KLF_ACTIVATE)
         Else
             sTmp = "00000409" '//อังกฤษ
-            iTmp = LoadKeyboardLayout(sTmp, 1)
+            iTmp = LoadKeyboardLayout(sTmp, KLF_ACTIVATE)
         End If
     End Sub
     ''' <summary>

@@ -430,11 +430,11 @@ Partial Public Class UCUser
         If UCase(PressKey) = "T" Then
             'TH
             i = "0000041e"
-            val = LoadKeyboardLayout(i, 1)
+            val = LoadKeyboardLayout(i, KLF_ACTIVATE)
         Else
             'EN
             i = "00000409"
-            val = LoadKeyboardLayout(i, 1)
+            val = LoadKeyboardLayout(i, KLF_ACTIVATE)
         End If
     End Sub
 
