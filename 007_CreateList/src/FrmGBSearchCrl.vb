@@ -223,7 +223,7 @@ Public NotInheritable Class FrmGBSearchCrl
             ' The type comes from the loaded field list; FirstOrDefault gives Nothing when the
             ' field id is not in it.
             crlStmt.Add(New CrlFunction.Statement With {.AndOr = dr("linkstatement").ToString,
-                        .TypeID = (From f As Field In dtAllField Where f.fieldID = dr("fieldid").ToString Select fieldType = f.typeID).FirstOrDefault,
+                        .TypeID = (From f As Field In dtAllField Where f.fieldID = dr("fieldid").ToString Select listTypeID = f.typeID).FirstOrDefault,
                         .FieldID = dr("fieldid").ToString, .CondID = dr("condtid").ToString _
                         , .Value1 = dr("value1").ToString, .Value2 = dr("value2").ToString, .Group = dr("statementgrp").ToString})
         Next
