@@ -521,9 +521,9 @@ Public NotInheritable Class FrmList : Inherits BelsaVik._inheritForm
         Dim cb As CheckBox = CType(sender, CheckBox)
         ' Each checkbox writes its own key, and those keys are the ones read in the constructor.
         If cb Is cbCrlMatchcase Then
-            SaveSetting("belsavik3_0", "setting", "crlsearchcase", CStr(cb.Checked.ToString))
+            SaveSetting("belsavik3_0", "setting", "crlsearchcase", cb.Checked.ToString)
         ElseIf cb Is cbRvfMatchcase Then
-            SaveSetting("belsavik3_0", "setting", "crlrvfsearchcase", CStr(cb.Checked.ToString))
+            SaveSetting("belsavik3_0", "setting", "crlrvfsearchcase", cb.Checked.ToString)
         End If
 
     End Sub

@@ -171,7 +171,7 @@ Public NotInheritable Class FrmListReviewFiles
 
         dgvRvf.EndEdit()
 
-        If CStr(tscType.ComboBox.SelectedValue.ToString) = "0" Then '--- all type
+        If tscType.ComboBox.SelectedValue.ToString = "0" Then '--- all type
             If tstRvfSearch.Text.Trim = "" Then ' --- get all rvfname type
                 ' Filtering only hides rows already loaded and runs no query. No. is renumbered
                 ' over visible rows only, so the visible list reads 1, 2, 3 and so on.

@@ -653,7 +653,7 @@ Public NotInheritable Class FrmReviewFile
         e.Result = False
         e.Window.ProgressStyle = ProgressBarStyle.Marquee
         ' ExportEXCELFile shows its own error message and returns False on failure.
-        e.Result = ExportEXCELFile(CType(CType(e.Arguments, List(Of Object))(0).ToString, String))
+        e.Result = ExportEXCELFile(CType(e.Arguments, List(Of Object))(0).ToString)
     End Sub
     Private Sub ExportCSV(ByVal sender As Object, ByVal e As LoadingEventArgs)
         e.Result = False
@@ -661,7 +661,7 @@ Public NotInheritable Class FrmReviewFile
         ' ExportCSVFile shows its own error messages and returns nothing, so Result is taken
         ' from csvExportOK, which its error handlers clear.
         csvExportOK = True
-        ExportCSVFile(CType(CType(e.Arguments, List(Of Object))(0).ToString, String))
+        ExportCSVFile(CType(e.Arguments, List(Of Object))(0).ToString)
         e.Result = csvExportOK
     End Sub
 
