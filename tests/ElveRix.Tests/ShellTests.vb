@@ -494,7 +494,7 @@ Public Class ShellTests
         Dim login = LoginOnline()
         Assert.True(CBool(Invoke(login, "SetOfflineDatabase")))
         Dim offline As New FrmLogin
-        Assert.False(CBool(Answer(Sub() Invoke(offline, "userLogonOffline", Officer, "wrong")).Count = 0))
+        Assert.False(Answer(Sub() Invoke(offline, "userLogonOffline", Officer, "wrong")).Count = 0)
         Dim ok As Boolean
         Answer(Sub() ok = CBool(Invoke(offline, "userLogonOffline", Officer, Password)))
         Assert.True(ok)
