@@ -87,7 +87,7 @@ Public Class FrmPTChangePassword
                     Cmd.Parameters.Add(":actdate", datetimes(0))
                     Cmd.Parameters.Add(":acttime", datetimes(1))
                     Cmd.Parameters.Add(":officerid", PtMod.OfficerID)
-                    Cmd.Parameters.Add(":ptactionid", "9")
+                    Cmd.Parameters.Add(":ptactionid", CInt(PTUser.PTACTType.CHANGEUSERPWD).ToString)
                     Cmd.Parameters.Add(":userid", Userid)
                     Cmd.CommandText = strSQL
                     Cmd.ExecuteNonQuery()

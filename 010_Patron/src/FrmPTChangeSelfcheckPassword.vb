@@ -78,7 +78,7 @@ Public Class FrmPTChangeSelfcheckPassword
                     Cmd.Parameters.Add(":actdate", dtNow(0))
                     Cmd.Parameters.Add(":acttime", dtNow(1))
                     Cmd.Parameters.Add(":officerid", PtMod.OfficerID)
-                    Cmd.Parameters.Add(":ptactionid", "9")
+                    Cmd.Parameters.Add(":ptactionid", CInt(PTUser.PTACTType.CHANGEUSERPWD).ToString)
                     Cmd.Parameters.Add(":userid", Userid)
                     Cmd.CommandText = sql
                     Cmd.ExecuteNonQuery()

@@ -121,7 +121,7 @@ Partial Public Class FrmPTRenew
                 End If
                 strSQL = "insert into lib_ptuserhistory ( actdate, acttime, officerid, ptactionid, userid) "
                 strSQL += " values  ( :actdate , :acttime, :officerid, :ptactionid, :userid )"
-                actionid = 6
+                actionid = PTUser.PTACTType.RENEW
                 Dim totalrecord1 As Integer = 0
                 ' A history row is inserted for every id in the list, whether or not its update
                 ' touched a row.

@@ -469,7 +469,7 @@ Partial Public Class FrmPTRenew
                         'เพิ่ม history
                         strSQL = "insert into lib_ptuserhistory ( actdate, acttime, officerid, ptactionid, userid) "
                         strSQL += " values  ( :actdate , :acttime, :officerid, :ptactionid, :userid )"
-                        Dim actionid As Integer = 6
+                        Dim actionid As Integer = PTUser.PTACTType.RENEW
                         Dim uid As String
                         ' One history row (action 6) is written per renewed userid, and all of
                         ' them carry the same server date and time taken at the start.

@@ -79,7 +79,7 @@ Public Class PTStudent
                 cmd.Parameters.Add(":acttime", ActTime)
                 cmd.Parameters.Add(":officerid", OfficerID)
                 ' Insert always logs action ID 1, while Update logs the value of historyActtype.
-                cmd.Parameters.Add(":ptactionid", "1")
+                cmd.Parameters.Add(":ptactionid", CInt(PTACTType.ADD).ToString)
                 cmd.Parameters.Add(":userid", Userid)
 
                 cmd.CommandText = strSQL

@@ -78,7 +78,7 @@ Public Class PTEmployee : Inherits PTUser
                 cmd.Parameters.Add(":officerid", OfficerID)
                 ' Insert always logs action id 1. Update logs whatever historyActtype the caller
                 ' set.
-                cmd.Parameters.Add(":ptactionid", 1.ToString)
+                cmd.Parameters.Add(":ptactionid", CInt(PTACTType.ADD).ToString)
                 cmd.Parameters.Add(":userid", Userid)
                 cmd.CommandText = strSQL
                 cmd.ExecuteNonQuery()
@@ -319,7 +319,7 @@ Public Class PTExtPerson : Inherits PTUser
                 cmd.Parameters.Add(":actdate", ActDate)
                 cmd.Parameters.Add(":acttime", ActTime)
                 cmd.Parameters.Add(":officerid", OfficerID)
-                cmd.Parameters.Add(":ptactionid", "1")
+                cmd.Parameters.Add(":ptactionid", CInt(PTACTType.ADD).ToString)
                 cmd.Parameters.Add(":userid", Userid)
                 cmd.CommandText = strSQL
                 cmd.ExecuteNonQuery()
