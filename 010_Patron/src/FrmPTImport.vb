@@ -711,7 +711,7 @@ Public Class FrmPTImport
                 cmd.Parameters.Add(":actdate", strDate)
                 cmd.Parameters.Add(":acttime", strTime)
                 cmd.Parameters.Add(":officerid", PtMod.OfficerID)
-                cmd.Parameters.Add(":ptactionid", FormID.ToString)
+                cmd.Parameters.Add(":ptactionid", CInt(PTUser.PTACTType.IMPORTUSER).ToString)
                 cmd.Parameters.Add(":userid", userid)
                 cmd.CommandText = strInsHisory
                 cmd.ExecuteNonQuery()
