@@ -51,7 +51,7 @@ Public Class FrmPTSearch
         ' Add any initialization after the InitializeComponent() call.
         txtSearchFname.Select()
         load_condition()
-        cmbCondition.SelectedIndex = 1
+        cmbCondition.SelectedIndex = KeywordType.FNameLname
         searchtype = PTSearch.USER
 
 
@@ -117,7 +117,7 @@ Public Class FrmPTSearch
         cmbCondition.Items.Add(getMessage("เลขที่บัตรประชาชน"))
         cmbCondition.Items.Add(getMessage("ชื่อ - สกุล"))
         cmbCondition.Items.Add(getMessage("รหัสสมาชิก"))
-        cmbCondition.SelectedIndex = 1
+        cmbCondition.SelectedIndex = KeywordType.FNameLname
 
     End Sub
 
