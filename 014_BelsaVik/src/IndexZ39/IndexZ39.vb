@@ -161,12 +161,12 @@ Public Class IndexZ39
         sbm.Append(leader)
         sbm.Append(sb.ToString)
         sbm.Append(sbb.ToString)
-        sbm.Append(Chr(29))
+        sbm.Append(Chr(Constants.RT))
         marc = sbm.ToString
     End Sub
 
     ''' <summary>
-    ''' Same values as the literals 29 and 30 used in getRecord.
+    ''' RT closes the record getRecord builds; FT has the value of getRecord's own FT.
     ''' </summary>
     Private Class Constants
         Public Const RT As Integer = 29
