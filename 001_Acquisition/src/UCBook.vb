@@ -215,18 +215,15 @@ Public Class UcBook
     End Sub
 
     Private Sub txtAuthor_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAuthor.MouseHover
-        Dim tp As ToolTip = ToolTip1
-        tp.SetToolTip(txtAuthor, MessageLanguage.getMessage(Me.GetType, "ระบุชื่อผู้แต่ง (กรณีมีผู้แต่งมากกว่า 1 คน ใช้ ""และ"" ในการเชื่อม)"))
+        ToolTip1.SetToolTip(txtAuthor, MessageLanguage.getMessage(Me.GetType, "ระบุชื่อผู้แต่ง (กรณีมีผู้แต่งมากกว่า 1 คน ใช้ ""และ"" ในการเชื่อม)"))
     End Sub
 
     Private Sub txtISBN_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtISBN.MouseHover
-        Dim tp As ToolTip = ToolTip1
-        tp.SetToolTip(txtISBN, MessageLanguage.getMessage(Me.GetType, "ระบุ ISBN ไม่เกิน 13 หลัก Ex.xxxxxxxxxxxxx"))
+        ToolTip1.SetToolTip(txtISBN, MessageLanguage.getMessage(Me.GetType, "ระบุ ISBN ไม่เกิน 13 หลัก Ex.xxxxxxxxxxxxx"))
     End Sub
 
     Private Sub txtEdition_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtEdition.MouseHover
-        Dim tp As ToolTip = ToolTip1
-        tp.SetToolTip(txtEdition, MessageLanguage.getMessage(Me.GetType, "ครั้งที่พิมพ์ กรณีที่ไม่ระบุครั้งที่พิมพ์บนหน้าปก ให้ระบุครั้งที่พิมพ์เป็น 1"))
+        ToolTip1.SetToolTip(txtEdition, MessageLanguage.getMessage(Me.GetType, "ครั้งที่พิมพ์ กรณีที่ไม่ระบุครั้งที่พิมพ์บนหน้าปก ให้ระบุครั้งที่พิมพ์เป็น 1"))
     End Sub
 
     Private Sub txtISBN_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtISBN.KeyPress
