@@ -225,8 +225,7 @@ Partial Public Class UcNoReceiptOrder
                                     End If
                                     dt_UPID.Rows(0).Item("balance") = CDbl(dt_UPID.Rows(0).Item("balance").ToString()) - CDbl(dgvRow.Cells("ColInvoicePrice1").Value.ToString())
                                 Else
-                                    Dim Multi As Double = CDbl(dgvRow.Cells("ColInvoicePrice1").Value.ToString())
-                                    Dim Division As Double = Multi
+                                    Dim invoicePrice As Double = CDbl(dgvRow.Cells("ColInvoicePrice1").Value.ToString())
                                     cmd.CommandText = "select upid from lib_acqitem where acqitemid=:pacqitemid"
                                     cmd.Parameters.Add("pacqitemid", itId)
                                     Dim itemupid As String = Convert.ToString(cmd.ExecuteScalar())
@@ -288,10 +287,10 @@ Partial Public Class UcNoReceiptOrder
                                         If CDbl(dgvRow.Cells("ColPrice1").Value.ToString()) > CDbl(dgvRow.Cells("ColInvoicePrice1").Value.ToString()) Then
                                             DiffMoneychk = dgvRow.Cells("ColPrice1").Value.ToString() - dgvRow.Cells("ColInvoicePrice1").Value.ToString()
                                             'เท่ากับตามงบกัน
-                                            strSQL = objPolicy.INSERT_TRANSACTION(itId.ToString(), dt_UPID.Rows(idx).Item("unitid").ToString(), dt_UPID.Rows(idx).Item("budgetid").ToString(), Division, 10, excno, "ตรวจรับ", cmd, dt_UPID.Rows(idx).Item("upid").ToString(), False)
+                                            strSQL = objPolicy.INSERT_TRANSACTION(itId.ToString(), dt_UPID.Rows(idx).Item("unitid").ToString(), dt_UPID.Rows(idx).Item("budgetid").ToString(), invoicePrice, 10, excno, "ตรวจรับ", cmd, dt_UPID.Rows(idx).Item("upid").ToString(), False)
                                             cmd.CommandText = strSQL
                                             cmd.ExecuteNonQuery()
-                                            strSQL = objPolicy.UpdateBalance(dt_UPID.Rows(idx).Item("upid").ToString(), Division, "real", cmd)
+                                            strSQL = objPolicy.UpdateBalance(dt_UPID.Rows(idx).Item("upid").ToString(), invoicePrice, "real", cmd)
                                             cmd.CommandText = strSQL
                                             cmd.ExecuteNonQuery()
                                             'ตัดเพิ่ม
@@ -304,10 +303,10 @@ Partial Public Class UcNoReceiptOrder
                                         ElseIf CDbl(dgvRow.Cells("ColPrice1").Value.ToString()) < CDbl(dgvRow.Cells("ColInvoicePrice1").Value.ToString()) Then
                                             DiffMoneychk = dgvRow.Cells("ColInvoicePrice1").Value.ToString() - dgvRow.Cells("ColPrice1").Value.ToString()
                                             'เท่ากับตามงบกัน
-                                            strSQL = objPolicy.INSERT_TRANSACTION(itId.ToString(), dt_UPID.Rows(idx).Item("unitid").ToString(), dt_UPID.Rows(idx).Item("budgetid").ToString(), Division, 10, excno, "ตรวจรับ", cmd, dt_UPID.Rows(idx).Item("upid").ToString(), False)
+                                            strSQL = objPolicy.INSERT_TRANSACTION(itId.ToString(), dt_UPID.Rows(idx).Item("unitid").ToString(), dt_UPID.Rows(idx).Item("budgetid").ToString(), invoicePrice, 10, excno, "ตรวจรับ", cmd, dt_UPID.Rows(idx).Item("upid").ToString(), False)
                                             cmd.CommandText = strSQL
                                             cmd.ExecuteNonQuery()
-                                            strSQL = objPolicy.UpdateBalance(dt_UPID.Rows(idx).Item("upid").ToString(), Division, "real", cmd)
+                                            strSQL = objPolicy.UpdateBalance(dt_UPID.Rows(idx).Item("upid").ToString(), invoicePrice, "real", cmd)
                                             cmd.CommandText = strSQL
                                             cmd.ExecuteNonQuery()
                                             'ตัดเพิ่ม
@@ -318,14 +317,14 @@ Partial Public Class UcNoReceiptOrder
                                             cmd.CommandText = strSQL
                                             cmd.ExecuteNonQuery()
                                         Else
-                                            strSQL = objPolicy.INSERT_TRANSACTION(itId.ToString(), dt_UPID.Rows(idx).Item("unitid").ToString(), dt_UPID.Rows(idx).Item("budgetid").ToString(), Division, 10, excno, "ตรวจรับ", cmd, dt_UPID.Rows(idx).Item("upid").ToString(), False)
+                                            strSQL = objPolicy.INSERT_TRANSACTION(itId.ToString(), dt_UPID.Rows(idx).Item("unitid").ToString(), dt_UPID.Rows(idx).Item("budgetid").ToString(), invoicePrice, 10, excno, "ตรวจรับ", cmd, dt_UPID.Rows(idx).Item("upid").ToString(), False)
                                             cmd.CommandText = strSQL
                                             cmd.ExecuteNonQuery()
-                                            strSQL = objPolicy.UpdateBalance(dt_UPID.Rows(idx).Item("upid").ToString(), Division, "real", cmd)
+                                            strSQL = objPolicy.UpdateBalance(dt_UPID.Rows(idx).Item("upid").ToString(), invoicePrice, "real", cmd)
                                             cmd.CommandText = strSQL
                                             cmd.ExecuteNonQuery()
                                         End If
-                                        dt_UPID.Rows(idx).Item("balance") = CDbl(dt_UPID.Rows(idx).Item("balance").ToString()) - Division
+                                        dt_UPID.Rows(idx).Item("balance") = CDbl(dt_UPID.Rows(idx).Item("balance").ToString()) - invoicePrice
                                     Next
                                 End If
                             End If
