@@ -119,8 +119,7 @@ Public Class FrmAcqSrlCancel
         For Each page As Tuple(Of String, Func(Of Control)) In {Tuple.Create("ยกเลิกสมาชิก", CType(Function() New UcSerialCancel, Func(Of Control))),
                                                                Tuple.Create("ประวัติการยกเลิก", CType(Function() New UcCancelExtendHistory, Func(Of Control)))}
             Dim tab As New TabPage(getMessage(page.Item1))
-            Dim make As Func(Of Control) = page.Item2
-            tab.Tag = make
+            tab.Tag = page.Item2
             tabs.TabPages.Add(tab)
         Next
         AddHandler tabs.SelectedIndexChanged, Sub() ShowTab(tabs.SelectedTab)
