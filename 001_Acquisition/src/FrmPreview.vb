@@ -124,7 +124,7 @@ Public Class FrmPreview
         Me.Close()
     End Sub
 
-    Private Sub CkbAll_MouseCaptureChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CkbAll.Click
+    Private Sub CkbAll_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CkbAll.Click
         If dgvResource.RowCount > 0 Then
             Try
                 Me.Cursor = Cursors.WaitCursor

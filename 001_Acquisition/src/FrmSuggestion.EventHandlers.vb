@@ -46,7 +46,7 @@ Partial Public Class FrmSuggestion
     ''' This reads ckbAll.Checked when the box is clicked and copies it to column 0 of every row.
     ''' DoEvents runs once per row, so other events can fire before the loop ends.
     ''' </summary>
-    Private Sub ckbAll_MouseCaptureChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckbAll.Click
+    Private Sub ckbAll_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckbAll.Click
         If dgvSuggestion.RowCount > 0 Then
 
             Try

@@ -443,7 +443,7 @@ Public Class UcBibSearch
     End Sub
 
     'เลือกทั้งหมด
-    Private Sub ckbAll_MouseCaptureChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbAll.Click
+    Private Sub ckbAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbAll.Click
         If dgvSearch.RowCount > 0 Then
             Try
                 Me.Cursor = Cursors.WaitCursor

@@ -268,7 +268,7 @@ Partial Public Class UcCashResources
         dgvSuggestion.EndEdit()
     End Sub
 
-    Private Sub ckbAll_MouseCaptureChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ckbAll.Click
+    Private Sub ckbAll_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ckbAll.Click
         For Each row As DataGridViewRow In dgvSuggestion.Rows
             row.Cells("ColCheck").Value = ckbAll.Checked
         Next

@@ -186,7 +186,7 @@ Partial Public Class UcComplimentResource
         End If
     End Sub
 
-    Private Sub ckbAll_MouseCaptureChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ckbAll.Click
+    Private Sub ckbAll_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ckbAll.Click
         If dgvSuggestion.RowCount > 0 Then
             Try
                 Me.Cursor = Cursors.WaitCursor
@@ -267,7 +267,7 @@ Partial Public Class UcComplimentResource
         End If
     End Sub
 
-    Private Sub ckbVendor_MouseCaptureChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ckbVendor.Click
+    Private Sub ckbVendor_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ckbVendor.Click
         If dgvSuggestion.RowCount > 0 Then
             Me.Cursor = Cursors.WaitCursor
             For i = 0 To dgvSuggestion.RowCount - 1

@@ -173,7 +173,7 @@ Public Class UcNOTCompareResource
         End If
     End Sub
 
-    Private Sub ckbAll_MouseCaptureChanged(sender As Object, e As EventArgs) Handles ckbAll.Click
+    Private Sub ckbAll_Click(sender As Object, e As EventArgs) Handles ckbAll.Click
         If dgvCompareResource.RowCount > 0 Then
             Try
                 Me.Cursor = Cursors.WaitCursor

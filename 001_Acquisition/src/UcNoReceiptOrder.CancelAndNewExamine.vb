@@ -444,7 +444,7 @@ Partial Public Class UcNoReceiptOrder
         End If
     End Sub
 
-    Private Sub ckbAll1_MouseCaptureChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbAll1.Click
+    Private Sub ckbAll1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbAll1.Click
         If DgvReceipt.RowCount > 0 Then
             Try
                 Me.Cursor = Cursors.WaitCursor

@@ -408,7 +408,7 @@ Partial Public Class UcNoSuggestion
             End If
         End If
     End Sub
-    Private Sub ckbAll_MouseCaptureChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckbAll.Click
+    Private Sub ckbAll_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckbAll.Click
         If dgvSuggestion.RowCount > 0 Then
             Dim i As Integer
             Try

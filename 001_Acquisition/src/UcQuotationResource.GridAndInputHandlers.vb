@@ -387,7 +387,7 @@ Partial Public Class UcQuotationResource
         If dgvSuggestion.CurrentRow IsNot Nothing Then dgvSuggestion.CurrentRow.Cells("ColCheck").Value = Not CBool(dgvSuggestion.CurrentRow.Cells("ColCheck").Value)
     End Sub
 
-    Private Sub ckbAll_MouseCaptureChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ckbAll.Click
+    Private Sub ckbAll_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ckbAll.Click
         For Each row As DataGridViewRow In dgvSuggestion.Rows
             row.Cells("ColCheck").Value = ckbAll.Checked
         Next

@@ -1117,7 +1117,7 @@ Public Class UcResourceSearch
     ''' ckbAll.Checked, as Select_ACQITEMIDList and the cell click handler do, therefore does not
     ''' retick or clear the rows.
     ''' </summary>
-    Private Sub ckbAll_MouseCaptureChanged(sender As Object, e As EventArgs) Handles ckbAll.Click
+    Private Sub ckbAll_Click(sender As Object, e As EventArgs) Handles ckbAll.Click
         If dgvSuggestion.RowCount > 0 Then
             Try
                 Me.Cursor = Cursors.WaitCursor

@@ -427,7 +427,7 @@ Partial Public Class UcThanksResource
         End If
     End Sub
 
-    Private Sub ckbAll_MouseCaptureChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckbAll.Click
+    Private Sub ckbAll_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckbAll.Click
         If dgvSuggestion.RowCount > 0 Then
             Try
                 Me.Cursor = Cursors.WaitCursor
@@ -485,7 +485,7 @@ Partial Public Class UcThanksResource
         End If
 
     End Sub
-    Private Sub ckbVendor_MouseCaptureChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckbVendor.Click
+    Private Sub ckbVendor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckbVendor.Click
         If dgvSuggestion.RowCount > 0 Then
             Me.Cursor = Cursors.WaitCursor
             For i As Integer = 0 To dgvSuggestion.RowCount - 1

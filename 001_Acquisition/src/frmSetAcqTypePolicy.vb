@@ -94,7 +94,7 @@ Public Class frmSetAcqTypePolicy
 
     End Sub
 
-    Private Sub ckAll_MouseCaptureChanged(sender As Object, e As EventArgs) Handles ckAll.Click
+    Private Sub ckAll_Click(sender As Object, e As EventArgs) Handles ckAll.Click
         If dgvTypePolicy.RowCount > 0 Then
             Try
                 Me.Cursor = Cursors.WaitCursor
