@@ -9,7 +9,7 @@ Imports BelsaVik.Database
 Public NotInheritable Class FrmDash
     Implements BelsaVik.ItfDash
 
-    Private Const FormID As Integer = 1
+    Private ReadOnly FormID As Integer = GlobalVar._FrmDash
     Private taskCount As Integer = 0
 
     Public Sub New()
