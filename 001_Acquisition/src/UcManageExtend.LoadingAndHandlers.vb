@@ -193,7 +193,7 @@ Partial Public Class UcManageExtend
             da.Fill(dt)
             If dt.Rows.Count > 0 Then
                 Dim r As DataRow = dt.Rows(0)
-                Dim fee As Double = CDbl(Val(r("fee").ToString))
+                Dim fee As Double = Val(r("fee").ToString)
                 For Each charge As String() In {New String() {"9", "temp", "ตัดงบประมาณประมาณการ (วารสาร)"}, New String() {"10", "real", "ตรวจรับ (วารสาร)"}}
                     cmd.CommandText = objPolicy.INSERT_TRANSACTION(r("acqitemid").ToString, r("unitid").ToString, r("budgetid").ToString, fee, charge(0), objClass.ReTextToInsert(txtMemberNo.Text), charge(2), cmd, r("upid").ToString, False)
                     cmd.ExecuteNonQuery()
