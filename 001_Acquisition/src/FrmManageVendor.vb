@@ -106,15 +106,13 @@ Public Class VendorPage
     End Function
 
     Private Sub AddVendor(ByVal sender As Object, ByVal e As EventArgs)
-        Dim f As String = flag
-        Dim dlg As New FrmAddVendor(f = "VENDORFLAG", f = "PUBLISHERFLAG", f = "BOOKSHOPFLAG", f = "DONERFLAG", False, f = "EDBFLAG")
+        Dim dlg As New FrmAddVendor(flag = "VENDORFLAG", flag = "PUBLISHERFLAG", flag = "BOOKSHOPFLAG", flag = "DONERFLAG", False, flag = "EDBFLAG")
         dlg.ShowDialog()
         Reload()
     End Sub
 
     Private Sub ImportVendor(ByVal sender As Object, ByVal e As EventArgs)
-        Dim f As String = flag
-        Dim dlg As New FrmImportVendor(f = "VENDORFLAG", f = "PUBLISHERFLAG", f = "BOOKSHOPFLAG", f = "DONERFLAG", f = "EDBFLAG")
+        Dim dlg As New FrmImportVendor(flag = "VENDORFLAG", flag = "PUBLISHERFLAG", flag = "BOOKSHOPFLAG", flag = "DONERFLAG", flag = "EDBFLAG")
         dlg.ShowDialog()
         Reload()
     End Sub
