@@ -582,7 +582,7 @@ comp:
                                 ' Percent = (complete + error) * 100 / rowsCount. For example, 3
                                 ' of 8 rows gives 37.5, which CInt rounds to 38. With zero rows
                                 ' the loop never runs, so there is no division.
-                                bgWorker.ReportProgress((CInt(((countComplete + countError) * 100) / CInt(rowsCount))))
+                                bgWorker.ReportProgress((CInt(((countComplete + countError) * 100) / rowsCount)))
                             End If
                         Next
                     End With
@@ -621,9 +621,9 @@ comp:
     Private Sub bgWorker_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles bgWorker.ProgressChanged
         lblPercent.Text = e.ProgressPercentage.ToString + "%"
         ProgressBar1.Value = e.ProgressPercentage
-        txtlooptotal.Text = Format(CInt(rowsCount), "###,###,##0")
-        txtloop1.Text = Format(CInt(countComplete), "###,###,##0")
-        txtloop2.Text = Format(CInt(countError), "###,###,##0")
+        txtlooptotal.Text = Format(rowsCount, "###,###,##0")
+        txtloop1.Text = Format(countComplete, "###,###,##0")
+        txtloop2.Text = Format(countError, "###,###,##0")
     End Sub
 
     Private Sub bgWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgWorker.RunWorkerCompleted
@@ -643,8 +643,8 @@ comp:
         btnImport.Enabled = True
         ' Rows neither completed nor in error. For example, 10 rows with 6 complete and 1 error
         ' leave 3.
-        countCancel = CInt(rowsCount) - (countComplete + countError)
-        txtloop3.Text = Format(CInt(countCancel), "###,###,##0")
+        countCancel = rowsCount - (countComplete + countError)
+        txtloop3.Text = Format(countCancel, "###,###,##0")
     End Sub
 
     Private Sub FrmImportItem2_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing

@@ -88,8 +88,8 @@ Partial Public Class FrmSuggestion
                             Else
                                 mAcq.PATRONID = UserID
                             End If
-                            mAcq.CREATEDATE = CStr(dtCreateDate)
-                            mAcq.CREATETIME = CStr(strTime)
+                            mAcq.CREATEDATE = dtCreateDate
+                            mAcq.CREATETIME = strTime
                             ' Parallel sites stamp their own organisation code as origin, and all
                             ' others stamp "CR".
                             If isParallelSite Then
@@ -225,8 +225,8 @@ Partial Public Class FrmSuggestion
                                 mAcq.PATRONID = UserID
                             End If
 
-                            mAcq.CREATEDATE = CStr(dtCreateDate)
-                            mAcq.CREATETIME = CStr(strTime)
+                            mAcq.CREATEDATE = dtCreateDate
+                            mAcq.CREATETIME = strTime
                             If isParallelSite Then
                                 mAcq.ORIGIN = LibConfig.OrgCode
                             Else
@@ -343,8 +343,8 @@ Partial Public Class FrmSuggestion
                                 mAcq.PATRONID = UserID
                             End If
 
-                            mAcq.CREATEDATE = CStr(dtCreateDate)
-                            mAcq.CREATETIME = CStr(strTime)
+                            mAcq.CREATEDATE = dtCreateDate
+                            mAcq.CREATETIME = strTime
                             If isParallelSite Then
                                 mAcq.ORIGIN = LibConfig.OrgCode
                             Else
