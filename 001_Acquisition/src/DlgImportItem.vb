@@ -2,7 +2,7 @@ Imports System.IO
 Imports BelsaVik
 Imports BelsaVik.Dates
 Imports System.Runtime.InteropServices
-Imports telreRen = Microsoft.Office.Interop.Excel
+Imports Excel = Microsoft.Office.Interop.Excel
 Imports System.ComponentModel
 Imports LoadingForm
 
@@ -13,9 +13,9 @@ Public Class DlgImportItem
     Private FileOpen As FileStream
     Private FileRead As StreamReader
     Private FileWrite As StreamWriter
-    Private oexcel As telreRen.Application
-    Private obook As telreRen.Workbook
-    Private osheet As telreRen.Worksheet
+    Private oexcel As Excel.Application
+    Private obook As Excel.Workbook
+    Private osheet As Excel.Worksheet
 
     Private FileName As String
     Private FileName2 As String
@@ -278,7 +278,7 @@ Public Class DlgImportItem
                 i = oexcel.Application.Sheets.Count
             Loop
         End If
-        osheet = CType(oexcel.Worksheets(1), telreRen.Worksheet)
+        osheet = CType(oexcel.Worksheets(1), Excel.Worksheet)
         ' The name sheet1 matches the [sheet1$] query in OpenExcel, so the abort file can be
         ' loaded again as an import.
         osheet.Name = "sheet1"
@@ -286,11 +286,11 @@ Public Class DlgImportItem
         obook.SaveAs(FileName2, SaveFormat(TypeFile))
         EndImport()
     End Sub
-    Friend Shared Function SaveFormat(ByVal ext As String) As telreRen.XlFileFormat
+    Friend Shared Function SaveFormat(ByVal ext As String) As Excel.XlFileFormat
         Select Case ext
-            Case ".xls" : Return telreRen.XlFileFormat.xlExcel8
-            Case ".csv" : Return telreRen.XlFileFormat.xlCSV
-            Case Else : Return telreRen.XlFileFormat.xlOpenXMLWorkbook
+            Case ".xls" : Return Excel.XlFileFormat.xlExcel8
+            Case ".csv" : Return Excel.XlFileFormat.xlCSV
+            Case Else : Return Excel.XlFileFormat.xlOpenXMLWorkbook
         End Select
     End Function
     Public Sub Generate_Sheet()
