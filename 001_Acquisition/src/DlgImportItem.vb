@@ -306,7 +306,7 @@ Public Class DlgImportItem
         osheet.Range("J1").Value = "PUBLISHER"
         ' Rows already counted as complete or error are skipped. eRow starts at 1, the header row,
         ' so the first written row lands on sheet row 2.
-        For i As Integer = CInt(countComplete + countError) To rowsCount - 1
+        For i As Integer = countComplete + countError To rowsCount - 1
             eRow += 1
             writeExcel(eRow, i)
         Next
