@@ -305,8 +305,7 @@ Partial Public Class ACQ_RECORD
             ' the record already gone.
             objdb.executeProcedure("del_bib", New BelsaVik.Database.SQLParam(":BibID", BIBID))
             objdb.Execute(saveBibHistory(BIBID, 3))
-            Dim res As Boolean = saveIndex(BIBID)
-            Return res
+            Return saveIndex(BIBID)
 
         Catch ex As Exception
 

@@ -48,8 +48,7 @@ Public Class BookFair
         strSQL &= " where i.processid = :status and i.acqbibid in (" & Ids(acqbibid) & ") and i.bookshop = :bookshop"
         If acqitemid <> "" Then strSQL &= " and i.acqitemid in (" & Ids(acqitemid) & ")"
         If patronid <> "" Then strSQL &= " and i.patronid = " & CLng(patronid)
-        Dim dt As DataTable = New DbExecute().GetRows(strSQL, New SQLParam(":status", status), New SQLParam(":bookshop", bookshop))
-        Return If(dt, New DataTable)
+        Return If(New DbExecute().GetRows(strSQL, New SQLParam(":status", status), New SQLParam(":bookshop", bookshop)), New DataTable)
     End Function
 
     ''' <summary>

@@ -375,8 +375,7 @@ Public Class UcEDBUse
     End Sub
 
     Protected Overrides Function QueryList(ByVal keyword As String) As DataTable
-        Dim dt As DataTable = objEdb.QueryEDBUse("215,225", "9999", "")
-        Return Filter(Distinct(dt, "edbid", "edbtitle", "vendor", "edblink", "edbstartdate", "edbenddate"), keyword, "edbtitle", "vendor")
+        Return Filter(Distinct(objEdb.QueryEDBUse("215,225", "9999", ""), "edbid", "edbtitle", "vendor", "edblink", "edbstartdate", "edbenddate"), keyword, "edbtitle", "vendor")
     End Function
 End Class
 
