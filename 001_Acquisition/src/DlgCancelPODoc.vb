@@ -235,7 +235,7 @@ Public Class DlgCancelPODoc
         Me.DialogResult = Windows.Forms.DialogResult.Retry
     End Sub
 
-    Private Sub ckbAll_MouseCaptureChanged(sender As Object, e As System.EventArgs) Handles ckbAll.Click
+    Private Sub ckbAll_Click(sender As Object, e As System.EventArgs) Handles ckbAll.Click
         If dgvResource.RowCount > 0 Then
             Try
                 Me.Cursor = Cursors.WaitCursor

@@ -378,7 +378,7 @@ Public Class DlgChangeBudget
     ''' Runs on the click, after it has already toggled ckbAll.Checked, so the
     ''' rows follow the box's new state.
     ''' </summary>
-    Private Sub ckbAll_MouseCaptureChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbAll.Click
+    Private Sub ckbAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbAll.Click
         If dgvResource.RowCount > 0 Then
             Try
                 Me.Cursor = Cursors.WaitCursor

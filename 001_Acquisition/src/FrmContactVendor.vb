@@ -425,7 +425,7 @@ Public Class FrmContactVendor
     End Sub
 
 #Region " Vendor List "
-    Private Sub ckbAll_MouseCaptureChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckbAll.Click
+    Private Sub ckbAll_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckbAll.Click
         If dgvVendor.RowCount > 0 Then
             Try
                 Me.Cursor = Cursors.WaitCursor

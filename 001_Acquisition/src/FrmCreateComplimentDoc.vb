@@ -510,7 +510,7 @@ Public Class FrmCreateComplimentDoc
     End Sub
 
 #Region "CheckBox"
-    Private Sub ckbAll_MouseCaptureChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbAll.Click
+    Private Sub ckbAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbAll.Click
         'รายการสำเนา
         If dgvSuggestion.RowCount > 0 Then
             Try

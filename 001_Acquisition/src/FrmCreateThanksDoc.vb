@@ -666,7 +666,7 @@ Public Class FrmCreateThanksDoc
         End If
     End Sub
 
-    Private Sub ckbAll_MouseCaptureChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckbAll.Click
+    Private Sub ckbAll_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckbAll.Click
         If dgvSuggestion.RowCount > 0 Then
             Try
                 Me.Cursor = Cursors.WaitCursor
