@@ -384,8 +384,8 @@ Public Class FrmClearCash
                     ' The amount used is the item total plus the fee. With sum 500.00, fee 20.00
                     ' and borrowing 600.00, txtUse shows 520.00 and the borrower must return
                     ' 80.00.
-                    clearCash = CDbl(sum + CDbl(txtFee.Text))
-                    txtUse.Text = CDbl(clearCash).ToString("#,##0.00")
+                    clearCash = sum + CDbl(txtFee.Text)
+                    txtUse.Text = clearCash.ToString("#,##0.00")
                     ' Both sides are parsed back from formatted text, so they compare at two
                     ' decimals. When they are equal, the result label is hidden and txtClear keeps
                     ' its earlier value.
@@ -414,8 +414,8 @@ Public Class FrmClearCash
                 ' An empty fee counts as zero and txtUse falls back to the item total. lblResult
                 ' and txtClear are then recalculated as for a typed fee.
                 txtFee.Text = "0.00"
-                clearCash = CDbl(sum + CDbl(txtFee.Text))
-                txtUse.Text = CDbl(clearCash).ToString("#,##0.00")
+                clearCash = sum + CDbl(txtFee.Text)
+                txtUse.Text = clearCash.ToString("#,##0.00")
                 txtFee_Leave(sender, e)
             End If
 
