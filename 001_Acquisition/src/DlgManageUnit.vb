@@ -443,7 +443,7 @@ Public Class DlgManageUnit
                 Dim tras As OracleTransaction = cnn.BeginTransaction
                 oracom.Transaction = tras
                 Try
-                    oracom.CommandText = acqrecord.ProcessTransection(strBudgetDate, strBudgetServerTime, strUnitID, 1, "", "", _AddBudget.Cost, Avai, _AddBudget.Cost, actual, _AddBudget.Note, "", "")
+                    oracom.CommandText = acqrecord.ProcessTransection(strBudgetDate, strBudgetServerTime, strUnitID, ActionTran.AddBud, "", "", _AddBudget.Cost, Avai, _AddBudget.Cost, actual, _AddBudget.Note, "", "")
                     oracom.ExecuteNonQuery()
                     tras.Commit()
                     MessageBox.Show(getMessage("บันทึกข้อมูลเรียบร้อย"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -498,7 +498,7 @@ Public Class DlgManageUnit
                 Dim tras As OracleTransaction = cnn.BeginTransaction
                 oracom.Transaction = tras
                 Try
-                    oracom.CommandText = acqrecord.ProcessTransection(strBudgetDate, strBudgetServerTime, strUnitID, 2, "", "", _CutBudget.Cost, Avai, _CutBudget.Cost, actual, _CutBudget.Note, "", "")
+                    oracom.CommandText = acqrecord.ProcessTransection(strBudgetDate, strBudgetServerTime, strUnitID, ActionTran.CutBud, "", "", _CutBudget.Cost, Avai, _CutBudget.Cost, actual, _CutBudget.Note, "", "")
                     oracom.ExecuteNonQuery()
                     tras.Commit()
                     MessageBox.Show(getMessage("บันทึกข้อมูลเรียบร้อย"), "", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -365,7 +365,7 @@ Public Class FrmAcqRollBack
 
                         Debug.Write(String.Format("{0}| {1}>>B", strAvailAmount, strActualAmount))
                         _Cmd.CommandText = acqRecord.ProcessTransection(TransacDate, TransacTime, ROW("UNITID").ToString, _
-                                                       14, ROW("ACQITEMID").ToString, "", _
+                                                       ActionTran.RollForecastSlashActual, ROW("ACQITEMID").ToString, "", _
                                                       strPrice, strAvailAmount, _
                                                      strPrice, strActualAmount, _
                                                      "", ROW("ACQTRANSACID").ToString, "")
