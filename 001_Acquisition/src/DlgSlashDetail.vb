@@ -196,7 +196,7 @@ Public Class DlgSlashDetail
                             If policy(0) = "1" Then
                                 ' Runs in the row's transaction, so a later failure in this row
                                 ' also undoes the budget deduction.
-                                oraCmd.CommandText = acqRecord.ProcessTransection(Ctdate, Cttime, bgunitid, 13, ACQRECid, "", tAmount, AVAILABLEAMOUNT, tAmount, ACTUALBALANCE, NoteSlash, "", "")
+                                oraCmd.CommandText = acqRecord.ProcessTransection(Ctdate, Cttime, bgunitid, ActionTran.SlashForecastSlashActual, ACQRECid, "", tAmount, AVAILABLEAMOUNT, tAmount, ACTUALBALANCE, NoteSlash, "", "")
                                 oraCmd.ExecuteNonQuery()
                             End If
                             '30-1
