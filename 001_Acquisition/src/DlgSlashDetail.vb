@@ -1008,7 +1008,7 @@ Public Class DlgSlashDetail
     ''' input. Other types only list the rows, with the state column hidden.
     ''' </summary>
     Private Sub DlgSlashDetail_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
-        If type = 2 Then
+        If type = SlashType.Slash Then
             If loaded AndAlso SlashBudgetUnit() Then Me.DialogResult = Windows.Forms.DialogResult.OK
         Else
             dgvSlashRecord.Columns(ColImgState.Name).Visible = False
