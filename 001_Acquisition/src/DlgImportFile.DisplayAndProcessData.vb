@@ -556,12 +556,12 @@ Partial Public Class DlgImportFile
                     ProgressDlg.ShowDialog()
             End Select
             ' With filter 7 or 8 active, the grid is emptied when no record is left in that group.
-            If FilterMode = 7 Or FilterMode = 8 Then
-                If FilterMode = 7 Then
+            If FilterMode = ModeDatas.FilterModePassed Or FilterMode = ModeDatas.FilterModeBlock Then
+                If FilterMode = ModeDatas.FilterModePassed Then
                     If CheckPasedBlock() = 0 Then
                         dgvResource.Rows.Clear()
                     End If
-                ElseIf FilterMode = 8 Then
+                ElseIf FilterMode = ModeDatas.FilterModeBlock Then
                     If dtRecord.Rows.Count - CheckPasedBlock() = 0 Then
                         dgvResource.Rows.Clear()
                     End If
