@@ -9,7 +9,10 @@ Imports BelsaVik.Database
 Public NotInheritable Class FrmDash
     Implements BelsaVik.ItfDash
 
-    Private ReadOnly FormID As Integer = GlobalVar._FrmDash
+    ' GlobalVar._FrmDash's number, kept as a constant: the shell's home page builds this dashboard
+    ' at start-up, and a first read of GlobalVar would set up its service client and query the
+    ' isParallelSite parameter there.
+    Private Const FormID As Integer = 1
     Private taskCount As Integer = 0
 
     Public Sub New()
