@@ -406,12 +406,12 @@ Public Class ShellTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub S11_NotesAddedSharedAndDeleted()
+    ''' <summary>The notes board after a login, with text added as a public note that every officer group sees.</summary>
+    Private Shared Function AddPublicNote(text As String) As UscNote
         LoginOnline()
         Dim board As New UscNote
         board.loadNotes()
-        Find(Of TextBox)(board, "txtNote").Text = "Stocktaking on Friday"
+        Find(Of TextBox)(board, "txtNote").Text = text
         Find(Of RadioButton)(board, "rdbPublic").Checked = True
         ' Choosing public asks which officer groups see the note.
         Answer(Sub() Click(board, "rdbPublic"), handler:=Sub(dlg)
@@ -419,6 +419,12 @@ Public Class ShellTests
                                                            Click(dlg, "btnOK")
                                                        End Sub)
         Click(board, "btnAdd")
+        Return board
+    End Function
+
+    <Fact>
+    Public Sub S11_NotesAddedSharedAndDeleted()
+        Dim board = AddPublicNote("Stocktaking on Friday")
 
         Dim id As String = Scalar("select max(noteid) from lib_note where message='Stocktaking on Friday'")
         Assert.NotEqual("0", Scalar("select count(*) from lib_noteview where noteid=:p0", id))
@@ -431,16 +437,7 @@ Public Class ShellTests
 
     <Fact>
     Public Sub S11_EditedPublicNoteKeepsItsShares()
-        LoginOnline()
-        Dim board As New UscNote
-        board.loadNotes()
-        Find(Of TextBox)(board, "txtNote").Text = "Inventory on Monday"
-        Find(Of RadioButton)(board, "rdbPublic").Checked = True
-        Answer(Sub() Click(board, "rdbPublic"), handler:=Sub(dlg)
-                                                           Click(dlg, "btnInUseAll")
-                                                           Click(dlg, "btnOK")
-                                                       End Sub)
-        Click(board, "btnAdd")
+        Dim board = AddPublicNote("Inventory on Monday")
         Dim id As String = Scalar("select max(noteid) from lib_note where message='Inventory on Monday'")
         Dim shares As String = Scalar("select count(*) from lib_noteview where noteid=:p0", id)
         Assert.NotEqual("0", shares)
