@@ -47,7 +47,6 @@ Public Class FrmUnitConfig
         ' The logged-in user is the default responsible officer until Button1 picks another.
         PatronId = BelsaVik.Member.Users.UserID
         txtPatron.Text = objPolicy.GetUserNameByOfficerid(BelsaVik.Member.Users.UserID)
-        GetMaxUnitID()
         Load_CurrentBudget()
         ' The defaults run from 1 October of currentYear to 30 September of the following year.
         ' currentYear is the latest stored YEAR, not the value shown in txtYear (MAX plus one).
