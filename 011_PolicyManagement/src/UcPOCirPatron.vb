@@ -136,12 +136,7 @@ Public Class UcPOCirPatron
     ''' </summary>
     Private Sub cmb1_SelectionChangeCommitted(sender As Object, e As System.EventArgs) Handles cmb1.SelectionChangeCommitted
         pageNo = 1
-        If rdb12.Checked = True Then
-            Call Load_PatronPolicy(POType.location, cmb1.SelectedValue.ToString)
-        End If
-        If rdb13.Checked = True Then
-            Call Load_PatronPolicy(POType.pttype, cmb1.SelectedValue.ToString)
-        End If
+        Call Reload_PatronPolicy()
     End Sub
 
     ''' <summary>
