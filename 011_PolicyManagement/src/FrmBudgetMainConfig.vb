@@ -137,27 +137,21 @@ Public Class FrmBudgetMainConfig
     Private Sub tsbAdd_Click(sender As Object, e As EventArgs) Handles tsbAdd.Click
         Dim total As Double = 0
         Dim db As New BelsaVik.Database.DbExecute
+        ' A new budget passes the highest stored budget id; an existing one passes its own id.
+        Dim _curBudget As String = _budgetid
         If _mode = OpenMode.New_Record Then
-            Dim _curBudget As String = ""
             strSQL = "select max(budgetid) from lib_acqbudget"
             _curBudget = db.GetResult(strSQL)
             ' An empty budget table gives a null max, which reads as "", so "0" is passed instead.
             If _curBudget = "" Then
                 _curBudget = "0"
             End If
-            Dim f As New FrmAddBudgetMain(txtYear.Text, _curBudget)
-            If f.ShowDialog = Windows.Forms.DialogResult.OK Then
-                budgetSource = f.myBudgetSource
-                save_budget = f.myBudget
-                dgvMainBudget.Rows.Add("", save_budget.UNITNAMETHAI, CDbl(save_budget.AMOUNT).ToString("#,##0.00"), f.UPID)
-            End If
-        Else
-            Dim f As New FrmAddBudgetMain(txtYear.Text, _budgetid)
-            If f.ShowDialog = Windows.Forms.DialogResult.OK Then
-                budgetSource = f.myBudgetSource
-                save_budget = f.myBudget
-                dgvMainBudget.Rows.Add("", save_budget.UNITNAMETHAI, CDbl(save_budget.AMOUNT).ToString("#,##0.00"), f.UPID)
-            End If
+        End If
+        Dim f As New FrmAddBudgetMain(txtYear.Text, _curBudget)
+        If f.ShowDialog = Windows.Forms.DialogResult.OK Then
+            budgetSource = f.myBudgetSource
+            save_budget = f.myBudget
+            dgvMainBudget.Rows.Add("", save_budget.UNITNAMETHAI, CDbl(save_budget.AMOUNT).ToString("#,##0.00"), f.UPID)
         End If
 
         ' In both modes the total is summed over every row in the grid.
