@@ -51,7 +51,6 @@ Public Class FrmPTSearch
         ' Add any initialization after the InitializeComponent() call.
         txtSearchFname.Select()
         load_condition()
-        cmbCondition.SelectedIndex = KeywordType.FNameLname
         searchtype = PTSearch.USER
 
 
