@@ -295,7 +295,6 @@ Public Class FrmCirDDSendResult
         Dim objread As New RequestGroup(reqGrpCode)
         Dim dt As DataTable = objread.GroupData
         Try
-            Dim paydeposit As Boolean = False
             If txtpayStatus.Tag.ToString = "0" Then ' ค้าบชำระ
                 If rbtCash.Checked = False And rbtdeposit.Checked = False Then
                     MessageBox.Show(getMessage("โปรดระบุรูปแบบการชำระ"))
@@ -308,7 +307,6 @@ Public Class FrmCirDDSendResult
                         objread.DDREQGRPPAYTIME = CirMod.Totime
                     End If
                     If objread.DDREQGRPPAYTYPE = RequestGroup.paytype.PAIDDEPOSITE Then
-                        paydeposit = True
                         Dim objPatron As New CirPatron(objread.DDREQGRPUSERID, True)
                         '---- เช็คยอดเงินประกัน พร้อมทั้งเติมเงิน ----
                         If CirMod.PartDeposit Then
@@ -327,7 +325,7 @@ Public Class FrmCirDDSendResult
                         End If
                         '---- เช็คยอดเงินประกัน พร้อมทั้งเติมเงิน ----
                     End If
-                    If objread.updatePay(paydeposit) Then
+                    If objread.updatePay(objread.DDREQGRPPAYTYPE = RequestGroup.paytype.PAIDDEPOSITE) Then
                         MessageBox.Show(getMessage("ชำระเงินค่าบริการเรียบร้อยแล้ว"))
                         txtpayStatus.Text = getMessage("ชำระแล้ว") '"ชำระแล้ว" 
                         txtpayStatus.Tag = objread.DDREQGRPPAYTYPE
