@@ -19,6 +19,24 @@ Partial Public NotInheritable Class FrmMainJindxSearch
     End Sub
 
     ''' <summary>
+    ''' Opens db, deletes this workstation's and officer's lock on bibid, closes db and reloads the
+    ''' list page. A failure shows warning 05.formID.10.stepNo; the list is reloaded either way.
+    ''' </summary>
+    Private Sub ReleaseOwnBibHandle(db As BelsaVik.Database.DbExecute, bibid As String, stepNo As String)
+        If db.OpenConn() Then
+            Try
+                DeleteOwnBibHandle(db, bibid)
+
+            Catch ex As Exception
+                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "05", formID, 10, stepNo) & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Finally
+                db.CloseConn()
+                loadMainIndex(pageNo1)
+            End Try
+        End If
+    End Sub
+
+    ''' <summary>
     ''' The lock row in lib_bibhandle is keyed by bibid, workstation IP and officer ID, so each
     ''' delete in this handler removes only the lock held by this workstation and user. Any path
     ''' that leaves the handler without setting e.Cancel lets the form close.
@@ -220,18 +238,7 @@ Partial Public NotInheritable Class FrmMainJindxSearch
                                 e.Cancel = True
                         End Select
                     Else
-                        If db.OpenConn() Then
-                            Try
-                                DeleteOwnBibHandle(db, bibId)
-
-                            Catch ex As Exception
-                                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "05", formID, 10, "1") & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                                Exit Sub
-                            Finally
-                                db.CloseConn()
-                                loadMainIndex(pageNo1)
-                            End Try
-                        End If
+                        ReleaseOwnBibHandle(db, bibId, "1")
                     End If
 
                 Else ' เเบบไม่ตรงสถานะ
@@ -242,36 +249,14 @@ Partial Public NotInheritable Class FrmMainJindxSearch
                             Idxeditor.btnSave_Click(Nothing, Nothing)
 
                             'ลบ bibhandle
-                            If db.OpenConn() Then
-                                Try
-                                    DeleteOwnBibHandle(db, bibId)
-
-                                Catch ex As Exception
-                                    MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "05", formID, 10, "3") & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                                    Exit Sub
-                                Finally
-                                    db.CloseConn()
-                                    loadMainIndex(pageNo1)
-                                End Try
-                            End If
+                            ReleaseOwnBibHandle(db, bibId, "3")
 
                         Case Windows.Forms.DialogResult.No
                             ' Choosing No discards the edits but still releases the lock.
                             e.Cancel = False
 
                             'ลบ bibhandle
-                            If db.OpenConn() Then
-                                Try
-                                    DeleteOwnBibHandle(db, bibId)
-
-                                Catch ex As Exception
-                                    MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "05", formID, 10, "4") & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                                    Exit Sub
-                                Finally
-                                    db.CloseConn()
-                                    loadMainIndex(pageNo1)
-                                End Try
-                            End If
+                            ReleaseOwnBibHandle(db, bibId, "4")
 
                         Case Else
                             e.Cancel = True
@@ -282,21 +267,9 @@ Partial Public NotInheritable Class FrmMainJindxSearch
                 Select Case MessageBox.Show("คุณต้องการปิดหน้า worksheet ใช่หรือไม่?", "", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                     Case Windows.Forms.DialogResult.Yes
                         'ลบ bibhandle
-                        If db.OpenConn() Then
-                            Try
-                                ' This branch uses the grid's ID, because the editor's ID is only
-                                ' read in the branches above.
-                                DeleteOwnBibHandle(db, bibidcheckin)
-
-                            Catch ex As Exception
-                                MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "05", formID, 10, "4") & vbCrLf & ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                                Exit Sub
-                            Finally
-                                db.CloseConn()
-                                loadMainIndex(pageNo1)
-                            End Try
-                        Else
-                        End If
+                        ' This branch uses the grid's ID, because the editor's ID is only read in
+                        ' the branches above.
+                        ReleaseOwnBibHandle(db, bibidcheckin, "4")
                     Case Windows.Forms.DialogResult.No
                         e.Cancel = True
                 End Select
