@@ -415,7 +415,8 @@ Public Class MARCConverter
                         Dim pos() As String = k.Subfield(0).Split("-"c)
                         ' The value is cut or padded with spaces to the range width, so "35-37"
                         ' keeps 3 characters.
-                        value = value.PadRight(CInt(pos(pos.Length - 1)) - CInt(pos(0)) + 1).Substring(0, CInt(pos(pos.Length - 1)) - CInt(pos(0)) + 1)
+                        Dim width As Integer = CInt(pos(pos.Length - 1)) - CInt(pos(0)) + 1
+                        value = value.PadRight(width).Substring(0, width)
                         Dim OLDMARC As String = mlMarc(k.TagID)(0)
                         mlMarc(k.TagID)(0) = OLDMARC.Substring(0, CInt(pos(0))) + value + OLDMARC.Substring(CInt(pos(pos.Length - 1)) + 1)
                     Case Else
