@@ -608,10 +608,9 @@ Public Class FrmViewArtCard
         If tsbItalic.Checked Then style = style Or FontStyle.Italic
         If tsbUnderline.Checked Then style = style Or FontStyle.Underline
 
-        Dim PrintFont As New Drawing.Font(tscFont.Text, CSng(tscSize.Text), style, GraphicsUnit.Point)
-
         ' Make a bitmap and calculate justification points.
-        Using bm As New Bitmap(1, 1), bm_gr As Drawing.Graphics = Drawing.Graphics.FromImage(bm)
+        Using PrintFont As New Drawing.Font(tscFont.Text, CSng(tscSize.Text), style, GraphicsUnit.Point),
+              bm As New Bitmap(1, 1), bm_gr As Drawing.Graphics = Drawing.Graphics.FromImage(bm)
             ' Halving the width of "bb" gives the width of one "b" while spreading the measuring
             ' padding. "Space plus b" minus that gives the width of one space.
             chW = bm_gr.MeasureString("b" & "b", PrintFont).Width / 2.0!
@@ -621,7 +620,6 @@ Public Class FrmViewArtCard
             ' the first BeginPrint, so the gen routines must run after this line.
             _spacewidth = chW / chWlf
         End Using
-        PrintFont.Dispose()
 
 
         ' Build the paragraphs of the selected card.
