@@ -772,11 +772,14 @@ Public Class FrmSrlItem
         ' Defaults are reapplied from the settings only when FrmItemDefault returns OK.
         Select Case f.ShowDialog
             Case DialogResult.OK
-                ' Without a check-in id, only class and status are set here.
+                ' Without a check-in id, the plain defaults are set.
                 Select Case _chkid
                     Case ""
                         cmbItemClass.SelectedValue = GetSetting("belsavik3_0", "serial", "defaultitemclass", "")
                         cmbItemStatus.SelectedValue = GetSetting("belsavik3_0", "serial", "defaultitemstatus", "")
+                        cmbLocation.SelectedValue = GetSetting("belsavik3_0", "serial", "defaultlocation", "")
+                        cmbCurLocate.SelectedValue = GetSetting("belsavik3_0", "serial", "defaultcurrentlocation", "")
+                        cmbCollection.SelectedValue = GetSetting("belsavik3_0", "serial", "defaultcollection", "")
 
                     Case Else
                         Select Case IssueType
@@ -794,14 +797,6 @@ Public Class FrmSrlItem
                                 cmbCollection.SelectedValue = GetSetting("belsavik3_0", "serial", "defaultcollection", "")
                         End Select
                 End Select
-
-                ' Without a check-in id, these three take the plain defaults. With one, the
-                ' branch above has already set them.
-                If _chkid = "" Then
-                    cmbLocation.SelectedValue = GetSetting("belsavik3_0", "serial", "defaultlocation", "")
-                    cmbCurLocate.SelectedValue = GetSetting("belsavik3_0", "serial", "defaultcurrentlocation", "")
-                    cmbCollection.SelectedValue = GetSetting("belsavik3_0", "serial", "defaultcollection", "")
-                End If
 
         End Select
 
