@@ -371,8 +371,8 @@ Public Class QuickCheckin
                     If subf.IndexOf(ChrW(31) & "l") <> -1 Then msg = msg & FC.ChangeDisplay(.Item("cC4").ToString, FC.SplitSubF(subf, "l", 2), Lang) & " "
                     If subf.IndexOf(ChrW(31) & "k") <> -1 Then msg = msg & FC.ChangeDisplay(.Item("cC3").ToString, FC.SplitSubF(subf, "k", 2), Lang) & " "
                     If subf.IndexOf(ChrW(31) & "j") <> -1 Then msg = msg & FC.ChangeDisplay(.Item("cC2").ToString, FC.SplitSubF(subf, "j", 2), Lang) & " "
-                    If subf.IndexOf(ChrW(31) & "i") <> -1 Then msg = msg & FC.ChangeDisplay(.Item("cC1").ToString, FC.SplitSubF(subf, "i", 2), Lang) & ")"
-                    If subf.IndexOf(ChrW(31) & "i") = -1 Then msg &= ")"
+                    If subf.IndexOf(ChrW(31) & "i") <> -1 Then msg = msg & FC.ChangeDisplay(.Item("cC1").ToString, FC.SplitSubF(subf, "i", 2), Lang)
+                    msg &= ")"
                     msg &= vbCrLf & "ใช่หรือไม่"
                 End With
             End If
