@@ -64,7 +64,7 @@ Partial Public NotInheritable Class FrmMainJindxSearch
             Dim id1numcode As String
             ' Only IDs starting with a lowercase "j" go on. Any other first character ends the
             ' handler, and the form closes with no prompt and no lock release.
-            id1numcode = bibidcheckin.Substring(0, Math.Min(1, bibidcheckin.Length))
+            id1numcode = Mid(bibidcheckin, 1, 1)
             Select Case id1numcode
                 Case "j" 'เเบบจัดทำดรรชนี
                     ' Single quotes are doubled because the ID is concatenated into the SQL text.
