@@ -48,22 +48,7 @@ Public Class StringConverter
         End Try
     End Function
     Public Shared Function GetImageFromString(ByVal strImage As String) As Image
-        Try
-            If strImage <> "" Then
-                Dim buf(strImage.Length) As Byte
-                Using stream As New MemoryStream((Convert.FromBase64String(strImage)))
-                    Dim img As Image = Image.FromStream(stream)
-                    Dim copy As Image = New Bitmap(img)
-                    img.Dispose()
-                    stream.Close()
-                    Return copy
-                End Using
-            Else
-                Return Nothing
-            End If
-        Catch ex As Exception
-            Return Nothing
-        End Try
+        Return SpineLabel.getImageFromString(strImage)
     End Function
     Public Shared Function GetStringFromImage(ByVal img As Image) As String
         Try
