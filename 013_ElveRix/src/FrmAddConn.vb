@@ -24,7 +24,7 @@ Public NotInheritable Class FrmAddConn
         Ds = New DataSet
         Ds.ReadXml(connFile)
         ' A file whose last connection was deleted holds no table.
-        If Ds.Tables.Count = 0 Then Ds.Tables.Add("Connection").Columns.AddRange({New DataColumn("ID"), New DataColumn("Name"), New DataColumn("Host"), New DataColumn("Default")})
+        If Ds.Tables.Count = 0 Then Ds.Tables.Add(FrmConnection.NewConnectionTable())
     End Sub
     ''' <summary>
     ''' Constructor สำหรับแก้ไข connector ที่ใช้งานอยู่

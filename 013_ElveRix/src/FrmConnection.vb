@@ -11,8 +11,7 @@ Public NotInheritable Class FrmConnection
     Sub New()
         InitializeComponent()
         If Not IO.File.Exists(connFile) Then
-            dtCon = New DataTable("Connection")
-            dtCon.Columns.Add("ID") : dtCon.Columns.Add("Name") : dtCon.Columns.Add("Host") : dtCon.Columns.Add("Default")
+            dtCon = NewConnectionTable()
             dtCon.Rows.Add("0", "wulibph4", "localhost", "1")
             Try
                 Dim dsCon As New DataSet
@@ -69,14 +68,22 @@ Public NotInheritable Class FrmConnection
         End Get
     End Property
 
+    ''' <summary>
+    ''' An empty table with the columns of connection.xml: ID, Name, Host and Default.
+    ''' </summary>
+    Friend Shared Function NewConnectionTable() As DataTable
+        Dim dt As New DataTable("Connection")
+        dt.Columns.Add("ID") : dt.Columns.Add("Name") : dt.Columns.Add("Host") : dt.Columns.Add("Default")
+        Return dt
+    End Function
+
     Private Sub loadConnection()
         Dim ds As New DataSet
         ds.ReadXml(connFile)
         ' Sorts the default row first, since a space sorts before "0", and the rest by name, e.g.
         ' " - b" before "0 - a". CopyToDataTable throws if the file holds no rows.
         If ds.Tables.Count = 0 OrElse ds.Tables(0).Rows.Count = 0 Then
-            dtCon = New DataTable("Connection")
-            dtCon.Columns.Add("ID") : dtCon.Columns.Add("Name") : dtCon.Columns.Add("Host") : dtCon.Columns.Add("Default")
+            dtCon = NewConnectionTable()
         Else
             dtCon = (From r In ds.Tables(0) Order By If(r("default").ToString = "1", " ", "0") & " - " & r.Item("name").ToString).CopyToDataTable
         End If
