@@ -98,8 +98,7 @@ Public Class PopupSearchTextBox
         If oDataTable.Rows.Count > 0 Then
             Me.DGV.Visible = True
         Else
-            Me.DGV.Visible = False
-            Me.Height = 13
+            InitUserControl()
             Return
         End If
         DGV.DataSource = oDS.Tables(0)
