@@ -265,12 +265,19 @@ Public Class SolrIndex
         Return url
     End Function
 
+    ''' <summary>
+    ''' The per-user useproxy value under ElveRix\Solr, False when it was never saved.
+    ''' </summary>
+    Private Function solrUseProxy() As Boolean
+        Return CType(GetSetting("ElveRix", "Solr", "useproxy", "false"), Boolean)
+    End Function
+
     Private Function ConnectSolr() As Boolean
         Dim url As String = solrUrl()
 
         ' Converting the String to Boolean accepts True/False text or a number. Any other stored
         ' value throws here, outside the Try, to the caller.
-        Dim useproxy As Boolean = CType(GetSetting("ElveRix", "Solr", "useproxy", "false"), Boolean)
+        Dim useproxy As Boolean = solrUseProxy()
         Try
             If useproxy Then
                 Dim solrConnection As SolrNet.Impl.SolrConnection = New SolrNet.Impl.SolrConnection(url) With {.HttpWebRequestFactory = New mySolrWebRequestFactory()}
@@ -1246,7 +1253,7 @@ Public Class SolrIndex
 
         Dim myHttpWebRequest As System.Net.WebRequest
         myHttpWebRequest = System.Net.WebRequest.Create(reqURI)
-        If CType(GetSetting("ElveRix", "Solr", "useproxy", "false"), Boolean) Then
+        If solrUseProxy() Then
             myHttpWebRequest.Proxy = mySolrWebRequestFactory.CreateProxy()
         End If
 
