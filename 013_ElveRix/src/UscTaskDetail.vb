@@ -98,11 +98,7 @@ Public NotInheritable Class UscTaskDetail
         textFont.Dispose()
         sf.Dispose()
         br.Dispose()
-        br = New SolidBrush(Color.Gainsboro)
-        Dim linePen As New Pen(br)
-        e.Graphics.DrawLine(linePen, arrowRect.Left, arrowRect.Top + 2, arrowRect.Left, arrowRect.Bottom - 2)
-        linePen.Dispose()
-        br.Dispose()
+        e.Graphics.DrawLine(Pens.Gainsboro, arrowRect.Left, arrowRect.Top + 2, arrowRect.Left, arrowRect.Bottom - 2)
         arrowRect.X += 4
         arrowRect.Width -= 8
         arrowRect.Y = countRect.Top - 4

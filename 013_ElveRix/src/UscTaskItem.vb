@@ -149,10 +149,7 @@ Public NotInheritable Class UscTaskItem
         ' For example, 12345 shows as "12,345" and 0 shows as "0".
         e.Graphics.DrawString(_taskCount.ToString("#,##0"), textFont, br, countRect, sf)
         br.Dispose()
-        br = New SolidBrush(Color.Gainsboro)
-        Using pn As New Pen(br)
-            e.Graphics.DrawLine(pn, arrowRect.Left, arrowRect.Top + 2, arrowRect.Left, arrowRect.Bottom - 2)
-        End Using
+        e.Graphics.DrawLine(Pens.Gainsboro, arrowRect.Left, arrowRect.Top + 2, arrowRect.Left, arrowRect.Bottom - 2)
         arrowRect.X += 4
         arrowRect.Width -= 8
         ' The triangle is 8 pixels tall and centred on the line between name and count, inset
@@ -169,18 +166,13 @@ Public NotInheritable Class UscTaskItem
             path.AddLine(arrowRect.Left + arrowRect.Width, arrowRect.Top, arrowRect.Left + CInt(arrowRect.Width / 2), arrowRect.Top + arrowRect.Height)
         End If
         path.CloseFigure()
-        br.Dispose()
         br = New SolidBrush(Color.FromArgb(51, 153, 204))
         Using pn As New Pen(br, 1.0F)
             e.Graphics.DrawPath(pn, path)
         End Using
         path.Dispose()
         br.Dispose()
-        br = New SolidBrush(Color.Gainsboro)
-        Using pn As New Pen(br)
-            e.Graphics.DrawLine(pn, lineRect.Left, lineRect.Bottom, lineRect.Right, lineRect.Bottom)
-        End Using
-        br.Dispose()
+        e.Graphics.DrawLine(Pens.Gainsboro, lineRect.Left, lineRect.Bottom, lineRect.Right, lineRect.Bottom)
         sf.Dispose()
         If isHover Then ControlPaint.DrawBorder3D(e.Graphics, New Rectangle(rect.X - 2, rect.Y - 2, rect.Width + 4, rect.Height + 4), Border3DStyle.Etched)
     End Sub
