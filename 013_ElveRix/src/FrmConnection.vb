@@ -39,14 +39,8 @@ Public NotInheritable Class FrmConnection
             ' Cached after the first read, so a row picked with the connect button wins over the
             ' stored default.
             If _serverName = "" Then
-                Dim dr = dtCon.AsEnumerable.FirstOrDefault(Function(r) r("default").ToString = "1")
-                If dr IsNot Nothing Then
-                    _serverName = dr("host").ToString
-                Else
-                    ' With no default row, the first row in the loaded order is used.
-                    Dim first = dtCon.AsEnumerable.FirstOrDefault()
-                    If first IsNot Nothing Then _serverName = first("host").ToString
-                End If
+                Dim dr = defaultConnection()
+                If dr IsNot Nothing Then _serverName = dr("host").ToString
             End If
             Return _serverName
         End Get
@@ -56,17 +50,20 @@ Public NotInheritable Class FrmConnection
     Public ReadOnly Property getServiceName As String
         Get
             If _serviceName = "" Then
-                Dim dr = dtCon.AsEnumerable.FirstOrDefault(Function(r) r("default").ToString = "1")
-                If dr IsNot Nothing Then
-                    _serviceName = dr("name").ToString
-                Else
-                    Dim first = dtCon.AsEnumerable.FirstOrDefault()
-                    If first IsNot Nothing Then _serviceName = first("name").ToString
-                End If
+                Dim dr = defaultConnection()
+                If dr IsNot Nothing Then _serviceName = dr("name").ToString
             End If
             Return _serviceName
         End Get
     End Property
+
+    ''' <summary>
+    ''' The row marked default or, with no default row, the first row in the loaded order;
+    ''' Nothing when the table is empty.
+    ''' </summary>
+    Private Function defaultConnection() As DataRow
+        Return If(dtCon.AsEnumerable.FirstOrDefault(Function(r) r("default").ToString = "1"), dtCon.AsEnumerable.FirstOrDefault())
+    End Function
 
     ''' <summary>
     ''' An empty table with the columns of connection.xml: ID, Name, Host and Default.
