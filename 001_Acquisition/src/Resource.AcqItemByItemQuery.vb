@@ -114,7 +114,7 @@ Partial Public Class Resource
                     End Select
                 End If
                 If cycle <> "9999" Then
-                    strSQL &= " and h.createdate between (select startdate from lib_acqsuggestioncycle where cycid =" & ToIdList(cycle) & ") and (select enddate from lib_acqsuggestioncycle where cycid = " & ToIdList(cycle) & ")" '16/06/2022
+                    strSQL &= " and i.acqitemid in (select h.acqitemid from lib_acqcreatehistory h where h.createdate between (select startdate from lib_acqsuggestioncycle where cycid =" & ToIdList(cycle) & ") and (select enddate from lib_acqsuggestioncycle where cycid = " & ToIdList(cycle) & "))" '16/06/2022
                 End If
 
                 If user <> "9999" Then strSQL &= " and i.patronid = " & ToIdList(user) ' 16/06/2022
@@ -219,7 +219,7 @@ Partial Public Class Resource
                     End Select
                 End If
                 If cycle <> "9999" Then
-                    strSQL &= " and h.createdate between (select startdate from lib_acqsuggestioncycle where cycid =" & ToIdList(cycle) & ") and (select enddate from lib_acqsuggestioncycle where cycid = " & ToIdList(cycle) & ")" '16/06/2022
+                    strSQL &= " and i.acqitemid in (select h.acqitemid from lib_acqcreatehistory h where h.createdate between (select startdate from lib_acqsuggestioncycle where cycid =" & ToIdList(cycle) & ") and (select enddate from lib_acqsuggestioncycle where cycid = " & ToIdList(cycle) & "))" '16/06/2022
                 End If
                 If user <> "9999" Then strSQL &= " and i.patronid = " & ToIdList(user) ' 16/06/2022
                 strSQL &= " and bib.mattypeid<>2"

@@ -936,6 +936,28 @@ Public Class AcqJobTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub A11_CopiesListedOneByOneByTheirSuggestionCycle()
+        ' A title of one copy set aside (not acquired), its history within the cycle.
+        db.Execute("insert into lib_acqsuggestioncycle(cycid, cycdesc, startdate, enddate) values (902, 'รอบรายเล่ม', '25000101', '26991231')")
+        db.Execute("insert into lib_acqbib (acqbibid, title, author, isbn, publisherid, prioid, mattypeid, langcode, year) values (902, 'รายเล่มตามรอบ', 'มาลัย ชูพินิจ', '9786160000902', 2, 3, 1, 'tha', '2567')")
+        db.Execute("insert into lib_acqitem (acqitemid, acqbibid, processid, upid, locationid, price, netprice, isbookfair) values (902, 902, 99, 1, 1, 100, 100, 0)")
+        db.Execute("insert into lib_acqcreatehistory (acqitemid, createdate, createtime, crtypeid, officerid) values (902, '25690105', '090000', 1, 1)")
+        Dim culture As String = BelsaVik.LocalSettings.Default.SysCulture
+        Try
+            ' The English and the Thai lists alike.
+            For Each c In {"en", "th"}
+                BelsaVik.LocalSettings.Default.SysCulture = c
+                Dim dt = New Global.Acquisition.Resource().QueryAcqItembyItem("99", "", cycle:="902")
+                Assert.NotNull(dt)
+                Assert.Contains("902", dt.Rows.Cast(Of DataRow).Select(Function(r) r("acqitemid").ToString))
+            Next
+        Finally
+            BelsaVik.LocalSettings.Default.SysCulture = culture
+            db.Execute("delete from lib_acqsuggestioncycle where cycid = 902")
+        End Try
+    End Sub
+
     ''' <summary>Adds a confirmed suggestion of one copy, as a patron sends it from the web.</summary>
     Private Sub Suggest(sgid As String, title As String, author As String, isbn As String, year As String, edition As String, mattypeid As String, mediatype As String)
         db.Execute("insert into lib_acqsuggestion (sgid, sgtitle, sgauthor, sgisbn, sgpublisher, sgyear, sgedition, sgquantity, sgprice, sgnetprice, sgreason, sgdate, sgtime, sgstatus, confirmflag, sgrepeatflag, suggestuserid, locationid, mattypeid, mediatype, langcode, prioid, upid, unit) values (:id, :title, :author, :isbn, 2, :year, :edition, 1, 500, 500, 'Reference', '25691208', '100000', 1, 1, 0, 2001, 1, :mattype, :mediatype, 'eng', 3, 1, 'copy')",
