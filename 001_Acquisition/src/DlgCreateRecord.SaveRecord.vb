@@ -561,7 +561,11 @@ Partial Public Class DlgCreateRecord
                             End If
                             CompltetFlagSave = 1
                             Me.DialogResult = Windows.Forms.DialogResult.OK
+                        Else
+                            Throw New Exception("บันทึกข้อมูลไม่สำเร็จ")
                         End If
+                    Else
+                        Throw New Exception("บันทึกข้อมูลไม่สำเร็จ")
                     End If
                 Catch ex As Exception
                     ' Any exception in the statements, the ID read, the history inserts or the
@@ -580,7 +584,7 @@ Partial Public Class DlgCreateRecord
 
     ''' <summary>
     ''' This fills htNew with the saved values, keyed by grid column name. It returns False on any
-    ''' exception, and then the caller skips the commit.
+    ''' exception, and then the caller rolls the save back.
     ''' </summary>
     Private Function EditupdateDGV() As Boolean
         Dim Rowdatadgv As Integer = dtRecord.Rows.Count
