@@ -487,6 +487,7 @@ Partial Public Class DlgImportFile
                             dgvr.Cells(ColLocationID.Name).Value = GrobleID
                             dgvr.Cells(ColLocation.Name).Value = GrobleName
                             Dim acqcodeText As String = dgvr.Cells(ACQCODE.Name).Value.ToString
+                            Arrycol.Add(acqcodeText)
                             Dim dr As DataRow = dtRecord.Rows.Find(acqcodeText)
 
                             If (dr IsNot Nothing) Then

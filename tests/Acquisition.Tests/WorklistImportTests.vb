@@ -104,4 +104,66 @@ Partial Public Class WorklistGiftsThanksTests
         Assert.Equal("1", Scalar("select count(*) from lib_acqrecord where title like :t", New SQLParam(":t", "%" & tag)))
         form.Close()
     End Sub
+    <Fact>
+    Public Sub A04_RowGivenItsMissingLocationLeavesTheBlockedList()
+        Dim tag = Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "acqimport" & tag & ".xlsx")
+        Dim rows = {New Object() {"TITLE", "AUTHOR", "ISN", "UNIT", "NOTE", "Year", "Edition", "Reason", "VENDOR", "EXPIREDATE", "QUANTITY", "COPY", "PRICE", "NET PRICE"},
+                    New Object() {"ป่าพรุ " & tag, "สมชาย ใจดี", "9789740000141", "เล่ม", "", "2567", "1", "", "บริษัท ศูนย์หนังสือ จำกัด", "", 1, 1, 250, 200},
+                    New Object() {"Peat Swamps " & tag, "Somchai Jaidee", "", "เล่ม", "", "2567", "1", "", "บริษัท ศูนย์หนังสือ จำกัด", "", 1, 1, 300, 280}}
+        Using book As New OfficeOpenXml.ExcelPackage()
+            Dim sheet = book.Workbook.Worksheets.Add("Books")
+            For r = 0 To rows.Length - 1
+                For c = 0 To rows(r).Length - 1
+                    sheet.Cells(r + 1, c + 1).Value = rows(r)(c)
+                Next
+            Next
+            book.SaveAs(New IO.FileInfo(file))
+        End Using
+        ' The book type asks for a location as well, so both rows are blocked until one is set.
+        Dim need = Scalar("select necessaryfield from lib_acqrectype where acqrectypeid = 1")
+        db.Execute("update lib_acqrectype set necessaryfield = :n where acqrectypeid = 1", New SQLParam(":n", need & "Location/"))
+        Dim left As List(Of String) = Nothing
+        Dim asked As New List(Of String)
+        Try
+            Dim form = Open("FastACQDash")
+            Dim import = New Dictionary(Of String, Action(Of Form)) From {
+                {"DlgImportFile", Sub(d)
+                                      Session.Raise(d, "tsbType_Click", Nothing, EventArgs.Empty)
+                                      Session.Raise(d, "tsbBrowse_Click", Nothing, EventArgs.Empty)
+                                      Dim grid = Field(Of DataGridView)(d, "dgvResource")
+                                      For Each r As DataGridViewRow In grid.Rows
+                                          r.Cells("ColCheckBox").Value = True
+                                      Next
+                                      Session.Raise(d, "tsbBudget_Click", Nothing, EventArgs.Empty)
+                                      Session.Raise(d, "btBlock_Click", Nothing, EventArgs.Empty)
+                                      For Each r As DataGridViewRow In grid.Rows
+                                          r.Cells("ColCheckBox").Value = CStr(r.Cells("ColTitle").Value).StartsWith("ป่า")
+                                      Next
+                                      Session.Raise(d, "tsbLocation_Click", Nothing, EventArgs.Empty)
+                                      left = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("ColTitle").Value)).ToList
+                                      If d.Visible Then d.Close()
+                                  End Sub},
+                {"DlgSelectType", Sub(d)
+                                      If Field(Of String)(d, "TypeButton") = "SetType" Then Global.Acquisition.ComboValue.SelectValue(Session.Find(Of ComboBox)(d, "cbbSelected"), 1)
+                                      If Field(Of String)(d, "TypeButton") = "SetLocation" Then Global.Acquisition.ComboValue.SelectValue(Session.Find(Of ComboBox)(d, "cbbSelected"), 1)
+                                      Session.Raise(d, "btSetType_Click", Nothing, EventArgs.Empty)
+                                  End Sub},
+                {"DialogForm", Sub(d)
+                                   d.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                                   d.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+                               End Sub},
+                {"DlgProcessAnalysis", Sub(d)
+                                       End Sub},
+                {"DlgSelectBudgetUnit", UnitOne}}
+            asked = Run("No", Sub() Session.Raise(form, "tsImport_Click", Nothing, EventArgs.Empty), import)
+            form.Close()
+        Finally
+            db.Execute("update lib_acqrectype set necessaryfield = :n where acqrectypeid = 1", New SQLParam(":n", need))
+            IO.File.Delete(file)
+        End Try
+        ' The row with its ISBN passes once its location is set and leaves the blocked list; the
+        ' row without one stays.
+        Assert.True(left IsNot Nothing AndAlso left.SequenceEqual({"Peat Swamps " & tag}), String.Join(" | ", If(left, New List(Of String))) & " / " & String.Join(" | ", asked))
+    End Sub
 End Class
