@@ -226,8 +226,8 @@ Public Class FrmOrderStatistic
             ' Only status 0 rows reach side b; titles without any yield NULL noqty after the outer
             ' join.
             strSQL &= " AND e.status     =0 ) b"
-            strSQL &= " ON A.ACQBIBID = B.ACQBIBID"
-            strSQL &= " GROUP BY a.acqbibid,a.vdname,a.ACQTYPEDESC"
+            strSQL &= " ON A.ACQBIBID = B.ACQBIBID AND A.PRICE = B.PRICE AND A.VDNAME = B.VDNAME AND A.ACQTYPEDESC = B.ACQTYPEDESC"
+            strSQL &= " GROUP BY a.acqbibid,a.price,a.vdname,a.ACQTYPEDESC"
             strSQL &= " ORDER BY A.VDNAME,a.ACQTYPEDESC )"
             strSQL &= " GROUP BY VDNAME,ACQTYPEDESC"
             ' Grid row numbers follow this order: by type, then by vendor.

@@ -300,6 +300,30 @@ Public Class AcqJobTests
     End Sub
 
     <Fact>
+    Public Sub A23_VendorStatisticsCountATitleOfTwoPricesOnce()
+        ' One title of vendor 1: a copy received and a copy not at 100, a copy not received at 150.
+        Dim loc = BelsaVik.Library.LibConfig.LocationID
+        db.Execute("insert into lib_acqbib (acqbibid, title) values (995, 'Two prices')")
+        db.Execute("insert into lib_acqitem (acqitemid, acqbibid, acqtypeid, processid, vdid, upid, locationid) values (995, 995, 4, 602, 1, 1, " & loc & "), (996, 995, 4, 603, 1, 1, " & loc & "), (997, 995, 4, 603, 1, 1, " & loc & ")")
+        db.Execute("insert into lib_acqexamine (acqitemid, status, price) values (995, 1, 100), (996, 0, 100), (997, 0, 150)")
+        Try
+            Dim form = Open("vendorreport")
+            Run("OK", Sub() Session.Raise(form, "btnSearch_Click", Nothing, EventArgs.Empty))
+            Dim row = Field(Of DataGridView)(form, "dgvSuggestion").Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColVDNAME").Value) = "บริษัท ศูนย์หนังสือ จำกัด" AndAlso CStr(r.Cells("ColAcqType").Value) = "สั่งซื้อ")
+            Dim examined = " from lib_acqexamine e join lib_acqitem i on e.acqitemid = i.acqitemid where i.vdid = 1 and i.acqtypeid = 4 and i.locationid = " & loc
+            ' Each copy counts once, at its own price.
+            Assert.Equal(Scalar("select count(*)" & examined), CStr(row.Cells("ColQty").Value))
+            Assert.Equal(Scalar("select count(*)" & examined & " and e.status = 0"), CStr(row.Cells("ColNoRecpQty").Value))
+            Assert.Equal(CDbl(Scalar("select sum(e.price)" & examined)).ToString("#,##0.00"), CStr(row.Cells("ColAmount").Value))
+            form.Close()
+        Finally
+            db.Execute("delete from lib_acqexamine where acqitemid in (995, 996, 997)")
+            db.Execute("delete from lib_acqitem where acqbibid = 995")
+            db.Execute("delete from lib_acqbib where acqbibid = 995")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub A24_SuggestionHistoryShowsEachSuggestionsStep()
         SendSuggestion("3")
         Dim form As Form = Nothing
