@@ -336,6 +336,7 @@ Partial Public Class EDB
                     sqlCmd.CommandText = strSQL
                     sqlCmd.ExecuteNonQuery()
                     edbid = sqlCmd.Parameters(":tempid").Value.ToString
+                    sqlCmd.Parameters.Clear()
 
                     strSQL = "insert into lib_acqedbcreatehistory(edbid,edbcreatedate,edbcreatetime,officerid)"
                     strSQL &= " values("
