@@ -161,8 +161,7 @@ Public Class UcComplimentReceipt
                     ' and <tab>, so any other tag stays in the text.
                     txtSubject.Text = System.Text.RegularExpressions.Regex.Replace(.Rows(0)("CMPSUBJECT").ToString, "<[^>]*>", vbCrLf)
                     txtBody.Text = System.Text.RegularExpressions.Regex.Replace(Regex.Replace(.Rows(0)("CMPBODY").ToString, "<br>", vbCrLf), "<tab>", vbTab)
-                    ' txtTo is filled from CMPNO, the same column as txtDocNo.
-                    txtTo.Text = (Regex.Replace(.Rows(0)("CMPNO").ToString, "<[^>]*>", vbCrLf))
+                    txtTo.Text = (Regex.Replace(.Rows(0)("CMPTO").ToString, "<[^>]*>", vbCrLf))
                     txtFooter.Text = (Regex.Replace(.Rows(0)("CMPFOOTER").ToString, "<[^>]*>", vbCrLf))
                     txtPatron.Text = (Regex.Replace(.Rows(0)("CMPPATRON").ToString, "<[^>]*>", vbCrLf))
                     txtPosition.Text = (Regex.Replace(.Rows(0)("CMPPOSITION").ToString, "<[^>]*>", vbCrLf))

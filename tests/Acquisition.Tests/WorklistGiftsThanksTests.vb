@@ -259,6 +259,22 @@ Public Class WorklistGiftsThanksTests
             db.Execute("delete from lib_acqcmpresource where sgtitle like :t", New SQLParam(":t", title & "%"))
         End Try
     End Sub
+    <Fact>
+    Public Sub A16_GiftRequestLetterChosenOnTheReceiptTabShowsItsAddressee()
+        db.Execute("insert into lib_acqcmpresource (sgid, sgtitle, sgauthor, sgquantity, vdid, locationid, sgstatus, sgtype, mattypeid) values (9301, 'Lanna Weaving', 'Somsri', 1, 3, 1, 2, 1, 1)")
+        db.Execute("insert into lib_acqcmpdoc (cmpid, cmpno, senddocno, cmpsubject, cmpto, officerid, createdate, vdid, sendflag, printflag) values (9301, 'No. 0417', 'No. 0417', 'Request for gift', 'Mr Wichai Hai-than', 1, '25691217', 3, 1, 0)")
+        db.Execute("insert into lib_acqcmpitem (cmpid, acqitemid) values (9301, 9301)")
+        Dim form = Open("Node41")
+        Field(Of TabControl)(form, "TabControl1").SelectedIndex = 2
+        Dim receipt = Field(Of TabPage)(form, "TabPage3").Controls(0)
+        Dim grid = Field(Of DataGridView)(receipt, "dgvCMPDocument")
+        grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColCMPID").Value) = "9301").Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+        Session.Raise(receipt, "dgvQuotationDocument_SelectionChanged", Nothing, EventArgs.Empty)
+        ' The letter's addressee, not its number.
+        Assert.Equal("Mr Wichai Hai-than", Field(Of TextBox)(receipt, "txtTo").Text)
+        ' Mono raises the letter list's SelectionChanged while the page is disposed, which reloads an emptied grid.
+        Session.Answering("OK", Sub() form.Close())
+    End Sub
 
     <Fact>
     Public Sub A16_GiftEditedRightAfterTheListReloadsIsTheCurrentRowsGift()
