@@ -515,7 +515,7 @@ Partial Public Class ACQ_RECORD
 
         Return Data
     End Function
-    Public Function CloseacqRecord(ByVal ACQRECID As String, ByVal acqrecstatusid As Integer, ByVal CLOSEOFFICER As String, ByVal CLOSEDATE As String, ByVal CLOSETIME As String) As String
+    Public Function CloseacqRecord(ByVal oraCmd As OracleCommand, ByVal ACQRECID As String, ByVal acqrecstatusid As Integer, ByVal CLOSEOFFICER As String, ByVal CLOSEDATE As String, ByVal CLOSETIME As String) As String
         Dim Result As String = ""
 
         Dim StrSQL As String = ""
@@ -523,14 +523,19 @@ Partial Public Class ACQ_RECORD
 
         Dim objDB As New BelsaVik.Database.DbExecute()
 
-        StrSQL = String.Format("UPDATE LIB_ACQRECORD
+        StrSQL = "UPDATE LIB_ACQRECORD
                         SET
-                            acqrecstatusid = '{0}',
-                            CLOSEOFFICER = '{1}',
-                            CLOSEDATE = '{2}',
-                            CLOSETIME = '{3}'
+                            acqrecstatusid = :acqrecstatusid,
+                            CLOSEOFFICER = :closeofficer,
+                            CLOSEDATE = :closedate,
+                            CLOSETIME = :closetime
                         WHERE 
-                            ACQRECID = {4}", acqrecstatusid, CLOSEOFFICER, CLOSEDATE, CLOSETIME, ACQRECID)
+                            ACQRECID = :acqrecid"
+        oraCmd.Parameters.Add("acqrecstatusid", acqrecstatusid)
+        oraCmd.Parameters.Add("closeofficer", CLOSEOFFICER)
+        oraCmd.Parameters.Add("closedate", CLOSEDATE)
+        oraCmd.Parameters.Add("closetime", CLOSETIME)
+        oraCmd.Parameters.Add("acqrecid", ACQRECID)
 
         Return StrSQL
     End Function

@@ -216,8 +216,9 @@ Public Class DlgSlashDetail
 
                             ' The status 2 passed here matches the "2" that EditTransactionHistory
                             ' writes into postdata.
-                            oraCmd.CommandText = acqRecord.CloseacqRecord(ACQRECid, 2, Users.UserID, Ctdate, Cttime)
+                            oraCmd.CommandText = acqRecord.CloseacqRecord(oraCmd, ACQRECid, 2, Users.UserID, Ctdate, Cttime)
                             oraCmd.ExecuteNonQuery()
+                            oraCmd.Parameters.Clear()
                             '30-2 Precat
                             If policy(1) = "1" Then
                                 'Create bib
