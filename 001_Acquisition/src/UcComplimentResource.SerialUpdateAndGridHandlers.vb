@@ -296,7 +296,6 @@ Partial Public Class UcComplimentResource
         Try
             Me.Cursor = Cursors.WaitCursor
             If editmode Then
-                ClearControl(GlobalVar.EditMode.Edit)
                 ' Yes returns to editing without toggling the panel. No drops the edit, toggles
                 ' the panel and leaves edit mode.
                 If MessageBox.Show(getMessage(Me.GetType(), "คุณยังไม่ได้บันทึกการแก้ไขข้อมูล ต้องการกลับไปบันทึกก่อนหรือไม่"), "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
@@ -305,6 +304,7 @@ Partial Public Class UcComplimentResource
                 Else
                     Me.Cursor = Cursors.Default
                 End If
+                ClearControl(GlobalVar.EditMode.Edit)
                 If SplitContainer1.Panel2Collapsed = False Then
                     SplitContainer1.Panel2Collapsed = True
                     lblSplit.ImageIndex = 1
