@@ -20,6 +20,12 @@ Public Class UcReceiptOther
     ''' </summary>
     Dim pageNo As Integer
     Dim EDT As New DataTable
+    ''' <summary>
+    ''' The budget unit and inspection number of the last query, which the page buttons and the
+    ''' page size query again.
+    ''' </summary>
+    Dim searchUpid As String = "9999"
+    Dim searchKey As String = ""
 
     Sub New()
         InitializeComponent()
@@ -82,6 +88,8 @@ Public Class UcReceiptOther
         End Try
     End Sub
     Private Sub Query_OtherExamine(Optional upid As String = "9999", Optional ByVal key As String = "")
+        searchUpid = upid
+        searchKey = key
         Try
             Dim db As New BelsaVik.Database.DbExecute
             strSQL = "SELECT E.*,I.INVCODE,I.INVDATE FROM LIB_ACQOTHEREXAMINE E,LIB_ACQINVOICE I"
@@ -91,7 +99,7 @@ Public Class UcReceiptOther
                 strSQL += " AND E.UPID=" & upid
             End If
             If key <> "" Then
-                strSQL &= " AND E.EXCNO='" & txtSearch.Text.Replace("'", "''") & "'"
+                strSQL &= " AND E.EXCNO='" & key.Replace("'", "''") & "'"
             End If
             strSQL &= " ORDER BY E.EXCDATE"
             ' The whole result is kept in EDT; each page is cut from it in Load_OtherExamine.
@@ -198,31 +206,30 @@ Public Class UcReceiptOther
         ' Only reloads when the grid already shows rows.
         If dgvExamine.RowCount Then
             pageNo = 0
-            Query_OtherExamine()
+            Query_OtherExamine(searchUpid, searchKey)
             Load_OtherExamine(pageNo)
         End If
     End Sub
     Private Sub btnFirst_Click(sender As Object, e As EventArgs) Handles btnFirst.Click
         pageNo = 0
-        ' Calling Query_OtherExamine without arguments reloads every budget unit with no
-        ' inspection number filter.
-        Query_OtherExamine()
+        ' The page buttons query again with the last search's budget unit and inspection number.
+        Query_OtherExamine(searchUpid, searchKey)
         Load_OtherExamine(pageNo)
     End Sub
     Private Sub btnPrev_Click(sender As Object, e As EventArgs) Handles btnPrev.Click
         pageNo -= 1
-        Query_OtherExamine()
+        Query_OtherExamine(searchUpid, searchKey)
         Load_OtherExamine(pageNo)
     End Sub
 
     Private Sub btnNext_Click(sender As Object, e As EventArgs) Handles btnNext.Click
         pageNo += 1
-        Query_OtherExamine()
+        Query_OtherExamine(searchUpid, searchKey)
         Load_OtherExamine(pageNo)
     End Sub
     Private Sub btnLast_Click(sender As Object, e As EventArgs) Handles btnLast.Click
         pageNo = pageCount - 1
-        Query_OtherExamine()
+        Query_OtherExamine(searchUpid, searchKey)
         Load_OtherExamine(pageNo)
     End Sub
     Private Sub txtPage_KeyDown(sender As Object, e As KeyEventArgs) Handles txtPage.KeyDown
@@ -250,7 +257,7 @@ Public Class UcReceiptOther
 
     Private Sub btnSearch_Click(sender As Object, e As EventArgs) Handles btnSearch.Click
         Query_OtherExamine(cmbBudget.SelectedValue.ToString(), txtSearch.Text)
-        Load_OtherExamine(pageNo)
+        Load_OtherExamine(0)
     End Sub
 
     Private Sub txtSearch_KeyDown(sender As Object, e As KeyEventArgs) Handles txtSearch.KeyDown
@@ -258,7 +265,7 @@ Public Class UcReceiptOther
             Case Keys.Enter
                 Me.Cursor = Cursors.WaitCursor
                 Query_OtherExamine(cmbBudget.SelectedValue.ToString(), txtSearch.Text)
-                Load_OtherExamine(pageNo)
+                Load_OtherExamine(0)
                 Me.Cursor = Cursors.Default
         End Select
     End Sub

@@ -669,6 +669,28 @@ Public Class AcqJobTests
     End Sub
 
     <Fact>
+    Public Sub A14_OtherReceiptsSearchedByUnitKeepTheirUnitOnTheNextPage()
+        ' Twelve other receipts on unit 1 and three on unit 2, ten to a page.
+        db.Execute("insert into lib_acqinvoice (invid, invcode, invdate, vdid) values (9301, 'INV-OT', '25691201', 1)")
+        For i = 1 To 15
+            db.Execute("insert into lib_acqotherexamine (excdate, exctime, invid, status, note, price, excno, officerid, upid) values ('25691201', '100000', 9301, 1, '', 100, :no, 1, :upid)",
+                       New SQLParam(":no", "OT-" & If(i <= 12, "1-", "2-") & i), New SQLParam(":upid", If(i <= 12, "1", "2")))
+        Next
+        Dim screen = Open("receipt")
+        Run("OK", Sub() Field(Of TabControl)(screen, "TabControl1").SelectedIndex = 3)
+        Dim recp = Field(Of UserControl)(screen, "recp4")
+        Global.Acquisition.ComboValue.SelectValue(Field(Of ComboBox)(recp, "cmbBudget"), "1")
+        Dim asked = Run("OK", Sub()
+                                  Session.Raise(recp, "btnSearch_Click", Nothing, EventArgs.Empty)
+                                  Session.Raise(recp, "btnNext_Click", Nothing, EventArgs.Empty)
+                              End Sub)
+        ' The second page holds unit 1's last two (it held five of all fifteen: the search was dropped).
+        Dim shown = Field(Of DataGridView)(recp, "dgvExamine").Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(1).Value)).ToList
+        screen.Close()
+        Assert.True(shown.Count = 2 AndAlso shown.All(Function(n) n.StartsWith("OT-1-")), String.Join(" | ", shown.Concat(asked)))
+    End Sub
+
+    <Fact>
     Public Sub A19_BudgetHistoryShowsTheReceivedTitlesCharge()
         ReceiveTitle(OrderTitle("7"), "RC002")
         Dim form = Open("transaction")
