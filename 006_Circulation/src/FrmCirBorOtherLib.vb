@@ -508,25 +508,30 @@ Partial Public Class FrmCirBorOtherLib
                     Exit Sub
                 End If
 
-                Dim strReqid As String = dgvBorrow("colborrowreqid", e.RowIndex).Value.ToString
-                Dim RecItemid As String = dgvBorrow("colborrowitemid", e.RowIndex).Value.ToString
+                Dim strReqid As String = dgvBorrow("colborrowReqid", e.RowIndex).Value.ToString
+                Dim RecItemid As String = dgvBorrow("ColBorrowItemID", e.RowIndex).Value.ToString
 
                 Dim _r As Boolean = True
 
                 Dim objReq As RequestItem = New RequestItem(strReqid)
                 '   ยกเลิกกรณีอยู่ระหว่าง เตรียมรับขอยืม
                 Dim itemstatus As String = CirItem.GetItemstatus(RecItemid)
-                ' In single-row delete only these three statuses cancel anything. For any other
-                ' status the grid is only reloaded.
+                ' The item's status picks the cancel, as in the checked-rows delete; a failed
+                ' cancel is reported.
                 Select Case itemstatus
-                    Case "12"
+                    Case "12", "1"
                         _r = objReq.DeleteBeforeTransit(str, 4)
                     Case "29"
                         '   ยกเลิกกรณีอยู่ระหว่าง รับขอยืม
                         _r = objReq.DeleteAfterTransit(str)
                     Case "9"
                         _r = objReq.DeleteWhileTransit(str)
+                    Case Else
+                        _r = objReq.Deleterequest(str, 4)
                 End Select
+                If Not _r Then
+                    MessageBox.Show(Me.getMessage("ลบข้อมูลไม่สำเร็จ {0} รายการ", "1"))
+                End If
                 Call ShowItemRequest()
 
                 CirUtil.Lastaction(objPatron.rPatronid, CirUtil.Ciraction.Request)
@@ -539,8 +544,8 @@ Partial Public Class FrmCirBorOtherLib
         ' แสดงรายละเอียดทรัพยากร
         Dim ItemID As String = ""
         Dim BibID As String = ""
-        ItemID = dgvBorrow("colBorrowitemid", e.RowIndex).Value.ToString
-        BibID = dgvBorrow("colBorrowBibid", e.RowIndex).Value.ToString
+        ItemID = dgvBorrow("ColBorrowItemID", e.RowIndex).Value.ToString
+        BibID = dgvBorrow("ColBorrowBibid", e.RowIndex).Value.ToString
         CirItfCat.LoadItem(BibID, ItemID, BelsaVik.OpenMode.ReadOnly)
 
 

@@ -462,6 +462,39 @@ Public Class CirJobTests
     End Sub
 
     <Fact>
+    Public Sub ARequestOfACopyBackOnItsShelfIsCancelledByItsDeleteIcon()
+        Reset("6003-2")
+        Dim form = Session.OpenFromMenu(menu, "mnuBorOtherLib")
+        Ask("Yes", Sub()
+                      Enter(form, "txtPatroncode", "P1001")
+                      Enter(form, "txtBarcode", "CIR0006")
+                  End Sub)
+        ' The copy is back on its shelf (status 1) while the request still waits.
+        db.Execute("update lib_item set itemstatusid = 1 where itemid = '6003-2'")
+        Dim grid = Ctl(Of DataGridView)(form, "dgvBorrow")
+        ' The reason is typed into the InputBox the delete asks.
+        Dim reason As New Timer With {.Interval = 150}
+        AddHandler reason.Tick, Sub()
+                                    Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType Is GetType(Form) AndAlso x.Controls.OfType(Of TextBox).Any)
+                                    If f Is Nothing Then Return
+                                    reason.Stop()
+                                    f.Controls.OfType(Of TextBox).First.Text = "patron cancelled"
+                                    f.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                                End Sub
+        reason.Start()
+        Dim asked As List(Of String)
+        Try
+            asked = Ask("Yes", Sub() Raise(form, "dgvBorrow_CellClick", grid, New DataGridViewCellEventArgs(grid.Columns("colborrowdelete").Index, 0)))
+        Finally
+            reason.Dispose()
+        End Try
+        ' The request is cancelled (it stayed waiting, with nothing said).
+        Assert.True(Scalar("select requestflag from lib_ciritemrequest where itemid = '6003-2' and userid = 1001") = "4", String.Join(" | ", asked))
+        Assert.Equal(0, grid.Rows.Count)
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub ARequestedCopyIsSentReceivedAndFoundWaiting()
         Reset("6003-2")
         Dim asking = Session.OpenFromMenu(menu, "mnuBorOtherLib")
