@@ -437,7 +437,7 @@ Partial Public Class FrmWorksheet
                 For Each dr As DataRow In dt.Rows
                     ' Same adjacent-only check as for bibliographic records, keyed on JMARCID.
                     If dr("JMARCID").ToString() <> article_temp Then
-                        dgvLinkArticle.Rows.Add(dr("JMARCID").ToString(), dr("articletitle").ToString(), dr("authid").ToString())
+                        dgvLinkArticle.Rows.Add(dr("JMARCID").ToString(), dr("title").ToString(), dr("authid").ToString())
                         article_temp = dr("JMARCID").ToString()
                     End If
                 Next

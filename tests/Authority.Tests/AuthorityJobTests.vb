@@ -173,6 +173,26 @@ Public Class AuthorityJobTests
     End Sub
 
     <Fact>
+    Public Sub U02_ASubdivisionSavedWithANewHeadingStillListsItsLinkedArticles()
+        Dim subdivision = Unique("Diseases")
+        Dim id = New Authority.FcGenerateAuthRec().Generate_Authority("4", "180", " ", " ", "$x" & subdivision, "0", "", "", True, "2")
+        Dim subject = NewSubject("$a" & Unique("Lemurs") & "$x" & subdivision)
+        db.Execute("insert into lib_authsubdivisioncontrol (authid, subdivisionid) values (:a, :s)", New SQLParam(":a", subject), New SQLParam(":s", id))
+        Dim article = Unique("J")
+        db.Execute("insert into lib_srljfilter (jmarcid, title) values (:j, 'Lemur health')", New SQLParam(":j", article))
+        db.Execute("insert into lib_srljtaglist (jmarcid, tagid, authlink, subfield) values (:j, '650', :a, :s)", New SQLParam(":j", article), New SQLParam(":a", subject), New SQLParam(":s", ChrW(31) & "aLemurs" & ChrW(31) & "x" & subdivision & ChrW(30)))
+        Dim worksheet = OpenRecord(id)
+        Dim articles = Grid(worksheet, "dgvLinkArticle")
+        Session.WaitFor(Function() articles.Rows.Count = 1)
+        Dim field = Grid(worksheet, "dgvWorkSheet").Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Content").Value) = "$x" & subdivision)
+        field.Cells("Content").Value = "$x" & subdivision & "Care"
+        Session.Answering("OK", Sub() Session.Raise(worksheet, "btnSaveRecord_Click", Nothing, EventArgs.Empty))
+        ' The list is read again after the save, through the subdivision's article query.
+        Assert.Equal({article & "|Lemur health"}, articles.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value) & "|" & CStr(r.Cells(1).Value)))
+        worksheet.Close()
+    End Sub
+
+    <Fact>
     Public Sub U02_DeletingARecordCountsAndRemovesItsBibLinks()
         Dim heading = Unique("Voles")
         Dim id = NewSubject("$a" & heading)
