@@ -32,13 +32,13 @@ Public NotInheritable Class Frm006
                 Case MatType.ContinuingResources
                     data = "s" & data
                 Case MatType.ComputerFiles
-                    data = "c" & data
+                    data = "m" & data
                 Case MatType.MapsAndGlobes
                     data = "e" & data
                 Case MatType.GraphicMaterial
                     data = "g" & data
                 Case MatType.Music
-                    data = "m" & data
+                    data = "c" & data
                 Case MatType.Machineresources
                     data = "p" & data
             End Select

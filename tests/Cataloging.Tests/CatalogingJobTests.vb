@@ -404,6 +404,19 @@ Public Class CatalogingJobTests
     End Sub
 
     <Fact>
+    Public Sub C09_Field006WithoutItsLetterTakesTheLetterOfItsMaterial()
+        ' A 006 seeded from the 17 material positions of 008 gets the form letter of the record's material
+        Dim copy As New BelsaVik.ManageFile
+        copy.WriteCodePosition()
+        For Each material In {New With {.type = BelsaVik.MatType.ComputerFile, .letter = "m"}, New With {.type = BelsaVik.MatType.Music, .letter = "c"}}
+            Dim f006 As New Cataloging.Frm006
+            f006.getForm(New String("#"c, 17), material.type)
+            Assert.Equal(material.letter & New String("#"c, 17), f006.getValue)
+            f006.Dispose()
+        Next
+    End Sub
+
+    <Fact>
     Public Sub C09_OfflineWorksheetIsSavedAsAMarcFile()
         Dim title As String = "ออฟไลน์ " & Guid.NewGuid.ToString("N").Substring(0, 6)
         ' The offline copy of the dictionaries that the login writes
