@@ -18,7 +18,7 @@ Partial Public NotInheritable Class FrmNewOffline
         End If
     End Sub
 
-    Private Sub btnAddTag_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddTag.Click, cmiRemTag.Click
+    Private Sub btnAddTag_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddTag.Click, cmiAddTag.Click
         Dim frmAdd As New FrmAddTag(mngFile.Data.BibIndicator)
         If frmAdd.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' Tags are three-digit strings, so string comparison with "009" separates control

@@ -452,6 +452,42 @@ Public Class CatalogingJobTests
     End Sub
 
     <Fact>
+    Public Sub C09_OfflineWorksheetMenuRemovesARowAndAddsATag()
+        Dim copy As New BelsaVik.ManageFile
+        copy.WriteParameter() : copy.WriteBibTag() : copy.WriteSubfield() : copy.WriteIndicator() : copy.WriteLanguage() : copy.WriteCountry() : copy.WriteTemplate()
+        BelsaVik.PublicVar.OfflineMode = True
+        Dim f As Form
+        Try
+            f = Session.OpenFromMenu(New Cataloging.FrmMenu, "nodeNewOffline")
+        Finally
+            BelsaVik.PublicVar.OfflineMode = False
+        End Try
+        Dim grid = Session.Find(Of DataGridView)(f, "dgvWorkSheet")
+        ' The add-tag dialogs the menu opens, counted and closed unanswered
+        Dim asked As Integer = 0
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.OfType(Of Cataloging.FrmAddTag).ToList
+                                   asked += 1
+                                   d.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColTag").Value) = "300").Cells("ColData")
+            Part(Of ToolStripMenuItem)(f, "cmiRemTag").PerformClick()
+            Assert.False(grid.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells("ColTag").Value) = "300"))
+            Assert.Equal(0, asked)
+            Part(Of ToolStripMenuItem)(f, "cmiAddTag").PerformClick()
+            Assert.Equal(1, asked)
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub C10_OfflineFileIsImportedIntoTheCatalogue()
         Dim title As String = "นำเข้า " & Guid.NewGuid.ToString("N").Substring(0, 6)
         Dim offline As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Cataloging.FrmMenu).Assembly.Location), "Cataloging", "Offline")
