@@ -24,8 +24,8 @@ Partial Public NotInheritable Class FrmNewOffline
                         Dim rgx As String() =
                              {"[0-9]", "[0-9]", "[0-9]", "[0-9]", "[0-9]", "[acdnp]",
                              "[acdefgijkmoprt]", "[abcdms]", "[\s#a]", "[\s#a]", "2", "2",
-                             "[0-9]", "[0-9]", "[0-9]", "[0-9]", "[0-9]", "[#1234578uz]",
-                             "[#aciu]", "[#abc]", "4", "5", "0", "0"}
+                             "[0-9]", "[0-9]", "[0-9]", "[0-9]", "[0-9]", "[\s#1234578uz]",
+                             "[\s#aciu]", "[\s#abc]", "4", "5", "0", "0"}
                         Dim str As Char() = lData.ToCharArray
                         ' Positions past 23 match no Case, so a longer leader never indexes past
                         ' rgx. A shorter leader is repaired only as far as it goes.

@@ -38,8 +38,8 @@ Partial Public Class FrmNewOffline
         Dim keys As Dictionary(Of String, List(Of String)) = Nothing
         For Each kv In marcDict
             ' Keys are compared as strings, so every tag that sorts at or above "900" is skipped
-            ' without any check.
-            If kv.Key >= "900" Then Continue For
+            ' without any check. "leader" sorts there too and is kept by name.
+            If kv.Key >= "900" AndAlso kv.Key <> "leader" Then Continue For
 
             For Each marc In kv.Value
                 Select Case kv.Key
@@ -47,7 +47,7 @@ Partial Public Class FrmNewOffline
                         Dim patterns() As String = {"[0-9]", "[0-9]", "[0-9]", "[0-9]", "[0-9]", _
                                                     "[acdnp]", "[acdefgijkmoprt]", "[abcdms]", _
                                                     "[\s#a]", "[\s#a]", "2", "2", "[0-9]", "[0-9]", "[0-9]", "[0-9]", "[0-9]", _
-                                                    "[#1234578uz]", "[#aciu]", "[#abc]", "4", "5", "0", "0"}
+                                                    "[\s#1234578uz]", "[\s#aciu]", "[\s#abc]", "4", "5", "0", "0"}
                         Dim chars() As Char = marc.ToCharArray
                         ' Index i of patterns applies to leader position i. Only the positions
                         ' listed below are tested, so a leader longer than 24 characters never

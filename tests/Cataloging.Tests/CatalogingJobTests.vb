@@ -452,6 +452,40 @@ Public Class CatalogingJobTests
     End Sub
 
     <Fact>
+    Public Sub C09_OfflineWorksheetLeaderIsCheckedAndKeepsItsBlanks()
+        Dim copy As New BelsaVik.ManageFile
+        copy.WriteParameter() : copy.WriteBibTag() : copy.WriteSubfield() : copy.WriteIndicator() : copy.WriteLanguage() : copy.WriteCountry() : copy.WriteTemplate()
+        BelsaVik.PublicVar.OfflineMode = True
+        Dim f As Form
+        Try
+            f = Session.OpenFromMenu(New Cataloging.FrmMenu, "nodeNewOffline")
+        Finally
+            BelsaVik.PublicVar.OfflineMode = False
+        End Try
+        Dim grid = Session.Find(Of DataGridView)(f, "dgvWorkSheet")
+        SetField(grid, "245", "$aหัวระเบียน " & Guid.NewGuid.ToString("N").Substring(0, 6))
+        SetField(grid, "008", "670101s2567####th############000#0#tha#d")
+        ' The template's fields left unfilled are taken away, so nothing else in the record is checked wrong
+        For Each r In grid.Rows.Cast(Of DataGridViewRow).Where(Function(x) CStr(x.Cells("ColData").Value) = "$a").ToList
+            grid.Rows.Remove(r)
+        Next
+        ' A copied leader whose encoding level (17) the worksheet doesn't take; its blanks at 08 and 19 are valid
+        Session.Find(Of TextBox)(f, "txtLeader").Text = "00000nam#a2200000Ia#4500"
+        grid.Focus()
+        Assert.Equal({"บันทึกข้อมูลเรียบร้อยแล้ว"}, Session.Answering("OK", Sub() Session.Raise(f, "btnSave_Click", Nothing, EventArgs.Empty)))
+        Dim file As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Cataloging.FrmMenu).Assembly.Location), "Cataloging", "Offline", Session.Find(Of TextBox)(f, "txtBibID").Text & ".mrc")
+        Try
+            ' The level is set to unknown and the blanks stay blanks
+            Dim leader As String = IO.File.ReadAllLines(file)(1).Substring(0, 24)
+            Assert.Equal("nam a22", leader.Substring(5, 7))
+            Assert.Equal("ua 4500", leader.Substring(17))
+        Finally
+            IO.File.Delete(file)
+        End Try
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub C09_OfflineWorksheetMenuRemovesARowAndAddsATag()
         Dim copy As New BelsaVik.ManageFile
         copy.WriteParameter() : copy.WriteBibTag() : copy.WriteSubfield() : copy.WriteIndicator() : copy.WriteLanguage() : copy.WriteCountry() : copy.WriteTemplate()
