@@ -512,12 +512,12 @@ Partial Public Class UcThanksResource
         Try
             Me.Cursor = Cursors.WaitCursor
             If editmode Then
-                ClearControl(GlobalVar.EditMode.Edit)
                 If MessageBox.Show(BelsaVik.MessageLanguage.getMessage(Me.GetType(), "คุณยังไม่ได้บันทึกการแก้ไขข้อมูล ต้องการกลับไปบันทึกก่อนหรือไม่"), "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     Me.Cursor = Cursors.Default
                     Exit Sub
                 End If
                 Me.Cursor = Cursors.Default
+                ClearControl(GlobalVar.EditMode.Edit)
 
                 If SplitContainer1.Panel2Collapsed = False Then
                     SplitContainer1.Panel2Collapsed = True
