@@ -51,9 +51,10 @@ Partial Public NotInheritable Class FrmNonMarc
             title = RegularExpressions.Regex.Match(data, "\x1F[a][^\p{C}]+").ToString
             If title <> "" Then
                 ' The template must keep the placeholders in the order {0} {1} {2}. Each missing
-                ' subfield's placeholder is inserted after the previous one. Example: "10" &
-                ' ChrW(31) & "aTitle :" & ChrW(31) & "bsub /" & ChrW(31) & "cby X." gives Tag
-                ' "10{0} {1} {2}", title "Title" and subtitle "sub".
+                ' subfield's placeholder is inserted after the previous one. A $c has no box here,
+                ' so it stays in the template as it is. Example: "10" & ChrW(31) & "aTitle :" &
+                ' ChrW(31) & "bsub /" & ChrW(31) & "cby X." gives Tag "10{0} {1} " & ChrW(31) &
+                ' "cby X.", title "Title" and subtitle "sub".
                 data = data.Replace(title, "{0} ").Trim
                 ' Drops the separator and the code letter.
                 title = Mid(title, 3)
@@ -70,7 +71,6 @@ Partial Public NotInheritable Class FrmNonMarc
             End If
             statement = RegularExpressions.Regex.Match(data, "\x1F[c][^\p{C}]+").ToString
             If statement <> "" Then
-                data = data.Replace(statement, "{2} ").Trim
                 statement = Mid(statement, 3)
             Else
                 data = data.Replace("{1}", "{1} {2}")

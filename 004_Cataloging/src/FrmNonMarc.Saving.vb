@@ -41,12 +41,13 @@ Partial Public NotInheritable Class FrmNonMarc
             txt = txtSubTitle.Text.Trim
             If txt.Length > 0 Then b = ChrW(31) & "b" & txt & " "
             txt = txtAuthor.Text.Trim
-            ' The author text is used here as the 245 $c statement of responsibility and again
-            ' below for the 1XX entry.
+            ' The author text is used here as the 245 $c statement of responsibility, where the
+            ' loaded 245 had none, and again below for the 1XX entry.
             If txt.Length > 0 Then c = ChrW(31) & "c" & txt & " "
 
             ' Tag holds two indicator characters followed by a String.Format template whose {0},
-            ' {1} and {2} receive the $a, $b and $c text built above.
+            ' {1} and {2} receive the $a, $b and $c text built above (a loaded $c stands in the
+            ' template in place of {2}).
             fk = txtTitle.Tag.ToString
             ind = Mid(fk, 1, 2)
             fk = Mid(fk, 3)

@@ -207,6 +207,20 @@ Public Class CatalogingJobTests
     End Sub
 
     <Fact>
+    Public Sub C03_SimpleRecordFormKeepsTheTitlesStatementOfResponsibility()
+        Dim lang As New BelsaVik.CatData.LanguageDataTable
+        lang.AddLanguageRow("tha", "ไทย", "Thai")
+        Dim marc As String = MarcRecord.Build("00000nam a2200000 a 4500", "001x1", "008670101s        th            000 0 tha d", "24510$aการทำรายการ :$bฉบับย่อ /$cเรียบเรียงโดย สมชาย ใจดี.", "1000 $aสมชาย ใจดี")
+        Dim f As New Cataloging.FrmNonMarc(marc, lang)
+        Session.Find(Of ComboBox)(f, "cmbMatType").SelectedIndex = 0
+        Assert.Empty(Session.Answering("OK", Sub() Session.Raise(f, "btnSuccess_Click", Nothing, EventArgs.Empty)))
+        Dim f245 As String = Cataloging.MARCConverter.MARC2Dictionary(f.getMARC)("245")(0)
+        Assert.Contains(ChrW(31) & "cเรียบเรียงโดย สมชาย ใจดี.", f245)
+        Assert.Contains(ChrW(31) & "bฉบับย่อ", f245)
+        f.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub C03_RdaViewOpensARecordThatHasItsContentTypeButNoRdaMark()
         Dim f As New Cataloging.FrmViewRDA(MarcRecord.Build("00000nam a2200000 a 4500", "001b00000011", "24510$aอาร์ดีเอ", "336  $atext$2rdacontent"))
         Assert.Single(Cataloging.MARCConverter.MARC2Dictionary(f.getMARC)("336"))
