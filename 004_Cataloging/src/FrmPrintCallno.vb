@@ -788,8 +788,9 @@ Public NotInheritable Class FrmPrintCallno
         Next
 
         ' ลบของเก่า
-        If fromLabel IsNot Nothing AndAlso fromLabel IsNot s Then
-            ' The source is cleared after the copy, so a move leaves the original slot empty.
+        If fromLabel IsNot Nothing AndAlso fromLabel IsNot s AndAlso coutIdx > 0 Then
+            ' The source is cleared after the copy, so a move leaves the original slot empty. A
+            ' value that found no slot stays where it was.
             fromLabel.Tag = Nothing
             lbl_TagChanged(fromLabel)
         End If

@@ -355,6 +355,20 @@ Public Class CatalogingJobTests
         ' The label printer setting is empty: the default printer (the PDF printer) prints it
         Session.Answering("OK", Sub() Session.Raise(f, "tsbPrint_Click", Nothing, EventArgs.Empty))
         Assert.Equal(CStr(grid.Rows(0).Cells("ColCallno").Value), Scalar("select callno from lib_itemlabel where itemid=:i", New SQLParam(":i", "l" & bibid)))
+        ' The label dragged onto the last, filled one with "fill the empty ones" has no empty slot
+        ' to go to: it stays where it was
+        Dim last As Control = sheet.Controls(sheet.Controls.Count - 1)
+        Session.Raise(f, "lbl_DragDrop", last, New DragEventArgs(New DataObject(dragged), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+        Dim answer As New Timer With {.Interval = 100}
+        AddHandler answer.Tick, Sub()
+                                    For Each box In Application.OpenForms.OfType(Of BelsaVik.FrmInputBox).ToList
+                                        Session.Find(Of Button)(box, "btnSuccess").PerformClick()
+                                    Next
+                                End Sub
+        answer.Start()
+        Session.Raise(f, "lbl_DragDrop", last, New DragEventArgs(New DataObject(sheet.Controls(0)), 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move))
+        answer.Dispose()
+        Assert.NotNull(sheet.Controls(0).Tag)
         f.Close()
     End Sub
 
