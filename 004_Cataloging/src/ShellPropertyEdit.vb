@@ -140,9 +140,9 @@ Public Class ShellPropertyEdit
             ' A value type missing from this list writes nothing, yet the method still returns
             ' True.
             If (prop.ValueType Is GetType(String())) Then
-                ' Only zero-length pieces are dropped. Spaces and line breaks beside a semicolon
-                ' stay in the values, so "a; b" gives "a" and " b".
-                Dim aryValue() As String = sValue.Split(New Char() {";"c}, StringSplitOptions.RemoveEmptyEntries)
+                ' Each piece is trimmed and blank pieces are dropped, so the text GetProperty gives,
+                ' "x; " CRLF "y; " CRLF, writes back "x" and "y".
+                Dim aryValue() As String = sValue.Split(";"c).Select(Function(v) v.Trim).Where(Function(v) v <> "").ToArray
                 Dim ll As ShellProperty(Of String()) = TryCast(prop, ShellProperty(Of String()))
                 ll.Value = aryValue
             ElseIf (prop.ValueType Is GetType(String)) Then
