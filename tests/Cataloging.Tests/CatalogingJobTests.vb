@@ -47,6 +47,18 @@ Public Class CatalogingJobTests
         Return bibid
     End Function
 
+    ''' <summary>The offline worksheet, opened from the menu on the offline copy of the dictionaries that the login writes.</summary>
+    Private Shared Function OpenOfflineWorksheet() As Form
+        Dim copy As New BelsaVik.ManageFile
+        copy.WriteParameter() : copy.WriteBibTag() : copy.WriteSubfield() : copy.WriteIndicator() : copy.WriteLanguage() : copy.WriteCountry() : copy.WriteTemplate()
+        BelsaVik.PublicVar.OfflineMode = True
+        Try
+            Return Session.OpenFromMenu(New Cataloging.FrmMenu, "nodeNewOffline")
+        Finally
+            BelsaVik.PublicVar.OfflineMode = False
+        End Try
+    End Function
+
     ''' <summary>A screen's component its designer declares Friend (a menu, a strip).</summary>
     Private Shared Function Part(Of T)(ByVal form As Object, ByVal name As String) As T
         Return CType(form.GetType.GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form), T)
@@ -447,16 +459,7 @@ Public Class CatalogingJobTests
     <Fact>
     Public Sub C09_OfflineWorksheetIsSavedAsAMarcFile()
         Dim title As String = "ออฟไลน์ " & Guid.NewGuid.ToString("N").Substring(0, 6)
-        ' The offline copy of the dictionaries that the login writes
-        Dim copy As New BelsaVik.ManageFile
-        copy.WriteParameter() : copy.WriteBibTag() : copy.WriteSubfield() : copy.WriteIndicator() : copy.WriteLanguage() : copy.WriteCountry() : copy.WriteTemplate()
-        BelsaVik.PublicVar.OfflineMode = True
-        Dim f As Form
-        Try
-            f = Session.OpenFromMenu(New Cataloging.FrmMenu, "nodeNewOffline")
-        Finally
-            BelsaVik.PublicVar.OfflineMode = False
-        End Try
+        Dim f As Form = OpenOfflineWorksheet()
         SetField(Session.Find(Of DataGridView)(f, "dgvWorkSheet"), "245", "$a" & title)
         SetField(Session.Find(Of DataGridView)(f, "dgvWorkSheet"), "008", "######s2567####th############000#0#tha#d")
         ' Copy and Paste are in view (Mono lays out no height for rows that only spanning buttons fill)
@@ -481,15 +484,7 @@ Public Class CatalogingJobTests
 
     <Fact>
     Public Sub C09_OfflineWorksheetLeaderIsCheckedAndKeepsItsBlanks()
-        Dim copy As New BelsaVik.ManageFile
-        copy.WriteParameter() : copy.WriteBibTag() : copy.WriteSubfield() : copy.WriteIndicator() : copy.WriteLanguage() : copy.WriteCountry() : copy.WriteTemplate()
-        BelsaVik.PublicVar.OfflineMode = True
-        Dim f As Form
-        Try
-            f = Session.OpenFromMenu(New Cataloging.FrmMenu, "nodeNewOffline")
-        Finally
-            BelsaVik.PublicVar.OfflineMode = False
-        End Try
+        Dim f As Form = OpenOfflineWorksheet()
         Dim grid = Session.Find(Of DataGridView)(f, "dgvWorkSheet")
         SetField(grid, "245", "$aหัวระเบียน " & Guid.NewGuid.ToString("N").Substring(0, 6))
         SetField(grid, "008", "670101s2567####th############000#0#tha#d")
@@ -515,15 +510,7 @@ Public Class CatalogingJobTests
 
     <Fact>
     Public Sub C09_OfflineWorksheetMenuRemovesARowAndAddsATag()
-        Dim copy As New BelsaVik.ManageFile
-        copy.WriteParameter() : copy.WriteBibTag() : copy.WriteSubfield() : copy.WriteIndicator() : copy.WriteLanguage() : copy.WriteCountry() : copy.WriteTemplate()
-        BelsaVik.PublicVar.OfflineMode = True
-        Dim f As Form
-        Try
-            f = Session.OpenFromMenu(New Cataloging.FrmMenu, "nodeNewOffline")
-        Finally
-            BelsaVik.PublicVar.OfflineMode = False
-        End Try
+        Dim f As Form = OpenOfflineWorksheet()
         Dim grid = Session.Find(Of DataGridView)(f, "dgvWorkSheet")
         ' The add-tag dialogs the menu opens, counted and closed unanswered
         Dim asked As Integer = 0
