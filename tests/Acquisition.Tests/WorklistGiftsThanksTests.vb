@@ -237,8 +237,16 @@ Public Class WorklistGiftsThanksTests
     End Sub
     <Fact>
     Public Sub A16_GiftEditGoneBackToFromTheSplitIsSavedAsTyped()
-        Dim title = "Gift Back " & Guid.NewGuid.ToString("N").Substring(0, 6)
-        Dim form = Open("Node41")
+        EditGoneBackToFromTheSplitIsSavedAsTyped("Node41", "Gift Back ")
+    End Sub
+    <Fact>
+    Public Sub A17_ThanksListEditGoneBackToFromTheSplitIsSavedAsTyped()
+        EditGoneBackToFromTheSplitIsSavedAsTyped("Node42", "Thanks Back ")
+    End Sub
+    ''' <summary>Adds a gift on the gift list of the screen that node opens, edits its title, answers Yes to the split's question and saves.</summary>
+    Private Sub EditGoneBackToFromTheSplitIsSavedAsTyped(node As String, prefix As String)
+        Dim title = prefix & Guid.NewGuid.ToString("N").Substring(0, 6)
+        Dim form = Open(node)
         Dim list = Field(Of TabPage)(form, "TabPage5").Controls(0)
         Run("Yes", Sub() Session.Raise(list, "tsbNew_Click", Nothing, EventArgs.Empty),
             New Dictionary(Of String, Action(Of Form)) From {{"DlgAddCompliment", NewGift(title)}})
@@ -248,26 +256,6 @@ Public Class WorklistGiftsThanksTests
             Session.Raise(list, "tsbEditDetail_Click", Nothing, EventArgs.Empty)
             Session.Find(Of TextBox)(Field(Of Panel)(list, "pnlDetail").Controls(0), "txtBookTitle").Text = title & " edited"
             ' The split asks about the unsaved edit; Yes goes back to it, then it is saved.
-            Dim asked = Run("Yes", Sub() Session.Raise(list, "lblSplit_Click", Nothing, EventArgs.Empty))
-            asked.AddRange(Run("Yes", Sub() Session.Raise(list, "tabSave_Click", Nothing, EventArgs.Empty)))
-            Assert.True(Scalar("select count(*) from lib_acqcmpresource where sgtitle = :t", New SQLParam(":t", title & " edited")) = "1", String.Join(" | ", asked))
-            form.Close()
-        Finally
-            db.Execute("delete from lib_acqcmpresource where sgtitle like :t", New SQLParam(":t", title & "%"))
-        End Try
-    End Sub
-    <Fact>
-    Public Sub A17_ThanksListEditGoneBackToFromTheSplitIsSavedAsTyped()
-        Dim title = "Thanks Back " & Guid.NewGuid.ToString("N").Substring(0, 6)
-        Dim form = Open("Node42")
-        Dim list = Field(Of TabPage)(form, "TabPage5").Controls(0)
-        Run("Yes", Sub() Session.Raise(list, "tsbNew_Click", Nothing, EventArgs.Empty),
-            New Dictionary(Of String, Action(Of Form)) From {{"DlgAddCompliment", NewGift(title)}})
-        Try
-            Dim grid = Field(Of DataGridView)(list, "dgvSuggestion")
-            grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("ColitemTitle").Value).StartsWith(title)).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
-            Session.Raise(list, "tsbEditDetail_Click", Nothing, EventArgs.Empty)
-            Session.Find(Of TextBox)(Field(Of Panel)(list, "pnlDetail").Controls(0), "txtBookTitle").Text = title & " edited"
             Dim asked = Run("Yes", Sub() Session.Raise(list, "lblSplit_Click", Nothing, EventArgs.Empty))
             asked.AddRange(Run("Yes", Sub() Session.Raise(list, "tabSave_Click", Nothing, EventArgs.Empty)))
             Assert.True(Scalar("select count(*) from lib_acqcmpresource where sgtitle = :t", New SQLParam(":t", title & " edited")) = "1", String.Join(" | ", asked))
