@@ -885,6 +885,23 @@ Public Class CirJobTests
         form.Close()
     End Sub
 
+    ''' <summary>Raises the control's event as a key or mouse would, through its protected On... method.</summary>
+    Private Shared Sub Fire(control As Control, onEvent As String, e As EventArgs)
+        GetType(Control).GetMethod(onEvent, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(control, New Object() {e})
+    End Sub
+
+    <Fact>
+    Public Sub EnterInTheTrackingBoxDropsTheDashesOfItsCode()
+        ResetDeliveryRequest()
+        Dim form = Session.OpenFromMenu(menu, "mnuNewRD")
+        Enter(form, "txtrequestcode", "RD690001")
+        Dim box = Ctl(Of TextBox)(form, "txttracking")
+        box.Text = "EX-1234-TH"
+        Fire(box, "OnKeyUp", New KeyEventArgs(Keys.Enter))
+        Assert.Equal("EX1234TH", box.Text)
+        form.Close()
+    End Sub
+
     ''' <summary>Checks the item in on the check-in screen; returns the fine charged on the loan.</summary>
     Private Function FineOnCheckIn(barcode As String, cirid As String) As String
         Dim form = Session.OpenFromMenu(menu, "mnuCheckIN")
