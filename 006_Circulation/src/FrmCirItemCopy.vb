@@ -195,11 +195,11 @@ Public Class FrmCirItemCopy
         ' Double-clicks on a header give a row or column index of -1; they are ignored so that no
         ' value is read from outside the data rows.
         If e.RowIndex = -1 OrElse e.ColumnIndex = -1 Then Exit Sub
-        ' Column lookup by name ignores case, so "colbarcode" finds ColBarcode. Both results are
-        ' set before DialogResult, because setting OK closes a modal dialog and the caller then
-        ' reads the properties.
-        barcode_ = dgvitemCopy.Item("colbarcode", e.RowIndex).Value.ToString
-        sItemid_ = dgvitemCopy.Item("colitemid", e.RowIndex).Value.ToString
+        ' The columns are named as the designer spells them, as Mono's lookup by name keeps case.
+        ' Both results are set before DialogResult, because setting OK closes a modal dialog and
+        ' the caller then reads the properties.
+        barcode_ = dgvitemCopy.Item("ColBarcode", e.RowIndex).Value.ToString
+        sItemid_ = dgvitemCopy.Item("ColItemid", e.RowIndex).Value.ToString
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
     End Sub
 

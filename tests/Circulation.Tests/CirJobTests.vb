@@ -801,7 +801,7 @@ Public Class CirJobTests
             db.Execute("update lib_item set itemstatusid = 27 where itemid = :itemid", New SQLParam(":itemid", itemid))
         Next
         db.Execute("update lib_nddrequest set rqcurrentprocess = 1, requeststatus = 1, paymentstatus = 0, shippingcost = 0, totalcost = 30, receivedcost = null, pointdelvdate = null, pointdelvtime = null where requestid = 1")
-        db.Execute("update lib_nddreqitem set rdcurrentprocess = 1, rdstatus = 1, cirid = null, changeflag = null where requestid = 1")
+        db.Execute("update lib_nddreqitem set rdcurrentprocess = 1, rdstatus = 1, cirid = null, changeflag = null, itemid = case rditemid when 1 then '6003-3' else '6001-3' end where requestid = 1")
     End Sub
 
     Private Function RequestStep() As String
@@ -899,6 +899,22 @@ Public Class CirJobTests
         box.Text = "EX-1234-TH"
         Fire(box, "OnKeyUp", New KeyEventArgs(Keys.Enter))
         Assert.Equal("EX1234TH", box.Text)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ChangeCopyPutsThePickedCopyOnTheRightClickedRow()
+        ResetDeliveryRequest()
+        Reset("6001-1")
+        Dim form = Session.OpenFromMenu(menu, "mnuNewRD")
+        Enter(form, "txtrequestcode", "RD690001")
+        Dim grid = Ctl(Of DataGridView)(form, "dgvReqItem")
+        grid.CurrentCell = grid.Rows(0).Cells("colbarcode")
+        Dim cell = grid.GetCellDisplayRectangle(grid.Columns("colBarcode").Index, 1, False)
+        Fire(grid, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, cell.X + 2, cell.Y + 2, 0))
+        AskWithDialog(Of Global.Circulation.FrmCirItemCopy)(Sub(f) Raise(f, "dgvitemCopy_CellDoubleClick", Nothing, New DataGridViewCellEventArgs(0, 0)), "OK",
+                                                            Sub() Raise(form, "cmdchangeunit_Click", Nothing, EventArgs.Empty))
+        Assert.Equal("6003-3 6001-1", Scalar("select concat(max(case when rditemid = 1 then itemid end), ' ', max(case when rditemid = 2 then itemid end)) from lib_nddreqitem where requestid = 1"))
         form.Close()
     End Sub
 
