@@ -115,8 +115,8 @@ Partial Public Class libAnalyze
         ' Each distinct tag is visited once, so a repeat is reported once no matter how many
         ' copies there are.
         For Each tagStr In marcDict.Select(Function(o) o.TagID).Distinct()
-            ' Tags outside these three lists get neither the repeatability check nor the per-field
-            ' checks below.
+            ' Tags outside these three lists get no repeatability check, and of them only the leader
+            ' and 008 get the per-field checks below.
             If Not rptTags.Contains(tagStr) AndAlso Not rptAll.Contains(tagStr) AndAlso Not rptNoInd.Contains(tagStr) Then
                 Continue For
             End If
@@ -138,7 +138,7 @@ Partial Public Class libAnalyze
         Next
 
         For Each r In marcDict
-            If Not rptTags.Contains(r.TagID) AndAlso Not rptAll.Contains(r.TagID) AndAlso Not rptNoInd.Contains(r.TagID) Then
+            If r.TagID <> "ldr" AndAlso r.TagID <> "008" AndAlso Not rptTags.Contains(r.TagID) AndAlso Not rptAll.Contains(r.TagID) AndAlso Not rptNoInd.Contains(r.TagID) Then
                 Continue For
             End If
 
@@ -175,82 +175,82 @@ Partial Public Class libAnalyze
                 If UCLevel = VerifyLevel.National OrElse UCLevel = VerifyLevel.Minimal Then
                     Select Case mtype
                         Case MaterialType.Book
-                            If Regex.IsMatch(Mid(r.Subfield, 19, 4), "[\#abcdefghijklmop\|\s]{4}") Then
+                            If Not Regex.IsMatch(Mid(r.Subfield, 19, 4), "[\#abcdefghijklmop\|\s]{4}") Then
                                 errors.Add("เขตข้อมูล 008 ตำแหน่งที่ 18-21 ข้อมูลไม่ถูกต้อง")
                             End If
-                            If Regex.IsMatch(Mid(r.Subfield, 23, 1), "[\#abcdefgj\|\s]") Then
+                            If Not Regex.IsMatch(Mid(r.Subfield, 23, 1), "[\#abcdefgj\|\s]") Then
                                 errors.Add("เขตข้อมูล 008 ตำแหน่งที่ 22 ข้อมูลไม่ถูกต้อง")
                             End If
-                            If Regex.IsMatch(Mid(r.Subfield, 25, 4), "[\#abcdefgijklmnopqrstuvwyz256\|\s]{4}") Then
+                            If Not Regex.IsMatch(Mid(r.Subfield, 25, 4), "[\#abcdefgijklmnopqrstuvwyz256\|\s]{4}") Then
                                 errors.Add("เขตข้อมูล 008 ตำแหน่งที่ 24-27 ข้อมูลไม่ถูกต้อง")
                             End If
-                            If Regex.IsMatch(Mid(r.Subfield, 29, 1), "[\#acfilmosuz\|\s]") Then
+                            If Not Regex.IsMatch(Mid(r.Subfield, 29, 1), "[\#acfilmosuz\|\s]") Then
                                 errors.Add("เขตข้อมูล 008 ตำแหน่งที่ 28 ข้อมูลไม่ถูกต้อง")
                             End If
-                            If Regex.IsMatch(Mid(r.Subfield, 34, 1), "[01defhijmpsu\|]") Then
+                            If Not Regex.IsMatch(Mid(r.Subfield, 34, 1), "[01defhijmpsu\|]") Then
                                 errors.Add("เขตข้อมูล 008 ตำแหน่งที่ 33 ข้อมูลไม่ถูกต้อง")
                             End If
-                            If Regex.IsMatch(Mid(r.Subfield, 35, 1), "[\#abcd\|]") Then
+                            If Not Regex.IsMatch(Mid(r.Subfield, 35, 1), "[\#abcd\|\s]") Then
                                 errors.Add("เขตข้อมูล 008 ตำแหน่งที่ 34 ข้อมูลไม่ถูกต้อง")
                             End If
                         Case MaterialType.ComputerFile
-                            If Regex.IsMatch(Mid(r.Subfield, 23, 1), "[\#abcdefgj\|\s]") Then
+                            If Not Regex.IsMatch(Mid(r.Subfield, 23, 1), "[\#abcdefgj\|\s]") Then
                                 errors.Add("เขตข้อมูล 008 ตำแหน่งที่ 22 ข้อมูลไม่ถูกต้อง")
                             End If
-                            If Regex.IsMatch(Mid(r.Subfield, 29, 1), "[\#acfilmosuz\|\s]") Then
+                            If Not Regex.IsMatch(Mid(r.Subfield, 29, 1), "[\#acfilmosuz\|\s]") Then
                                 errors.Add("เขตข้อมูล 008 ตำแหน่งที่ 28 ข้อมูลไม่ถูกต้อง")
                             End If
                         Case MaterialType.Map
-                            If Regex.IsMatch(Mid(r.Subfield, 26, 1), "[abcdefguz\|]") Then
+                            If Not Regex.IsMatch(Mid(r.Subfield, 26, 1), "[abcdefguz\|]") Then
                                 errors.Add("เขตข้อมูล 008 ตำแหน่งที่ 25 ข้อมูลไม่ถูกต้อง")
                             End If
-                            If Regex.IsMatch(Mid(r.Subfield, 29, 1), "[\#acfilmosuz\|\s]") Then
+                            If Not Regex.IsMatch(Mid(r.Subfield, 29, 1), "[\#acfilmosuz\|\s]") Then
                                 errors.Add("เขตข้อมูล 008 ตำแหน่งที่ 28 ข้อมูลไม่ถูกต้อง")
                             End If
                         Case MaterialType.Music
-                            If Regex.IsMatch(Mid(r.Subfield, 21, 1), "[abcdeghijklmnuz\|]") Then
+                            If Not Regex.IsMatch(Mid(r.Subfield, 21, 1), "[abcdeghijklmnuz\|]") Then
                                 errors.Add("เขตข้อมูล 008 ตำแหน่งที่ 20 ข้อมูลไม่ถูกต้อง")
                             End If
-                            If Regex.IsMatch(Mid(r.Subfield, 24, 1), "[\#abcdfoqrs\|\s]") Then
+                            If Not Regex.IsMatch(Mid(r.Subfield, 24, 1), "[\#abcdfoqrs\|\s]") Then
                                 errors.Add("เขตข้อมูล 008 ตำแหน่งที่ 23 ข้อมูลไม่ถูกต้อง")
                             End If
-                            If Regex.IsMatch(Mid(r.Subfield, 25, 6), "[\#abcdefghikrsz\|\s]{6}") Then
+                            If Not Regex.IsMatch(Mid(r.Subfield, 25, 6), "[\#abcdefghikrsz\|\s]{6}") Then
                                 errors.Add("เขตข้อมูล 008 ตำแหน่งที่ 24-29 ข้อมูลไม่ถูกต้อง")
                             End If
-                            If Regex.IsMatch(Mid(r.Subfield, 31, 2), "[\#abcdefghijklmnoprstz\|\s]{2}") Then
+                            If Not Regex.IsMatch(Mid(r.Subfield, 31, 2), "[\#abcdefghijklmnoprstz\|\s]{2}") Then
                                 errors.Add("เขตข้อมูล 008 ตำแหน่งที่ 30-31 ข้อมูลไม่ถูกต้อง")
                             End If
                         Case MaterialType.Serial
-                            If Regex.IsMatch(Mid(r.Subfield, 19, 1), "[\#abcdefghijkmqstuwz\|\s]") Then
+                            If Not Regex.IsMatch(Mid(r.Subfield, 19, 1), "[\#abcdefghijkmqstuwz\|\s]") Then
                                 errors.Add("เขตข้อมูล 008 ตำแหน่งที่ 18 ข้อมูลไม่ถูกต้อง")
                             End If
-                            If Regex.IsMatch(Mid(r.Subfield, 20, 1), "[nrux\|]") Then
+                            If Not Regex.IsMatch(Mid(r.Subfield, 20, 1), "[nrux\|]") Then
                                 errors.Add("เขตข้อมูล 008 ตำแหน่งที่ 19 ข้อมูลไม่ถูกต้อง")
                             End If
-                            If Regex.IsMatch(Mid(r.Subfield, 22, 1), "[\#dlmnpw\|]") Then
+                            If Not Regex.IsMatch(Mid(r.Subfield, 22, 1), "[\#dlmnpw\|\s]") Then
                                 errors.Add("เขตข้อมูล 008 ตำแหน่งที่ 21 ข้อมูลไม่ถูกต้อง")
                             End If
-                            If Regex.IsMatch(Mid(r.Subfield, 24, 1), "[\#abcdfoqrs\|\s]") Then
+                            If Not Regex.IsMatch(Mid(r.Subfield, 24, 1), "[\#abcdfoqrs\|\s]") Then
                                 errors.Add("เขตข้อมูล 008 ตำแหน่งที่ 23 ข้อมูลไม่ถูกต้อง")
                             End If
-                            If Regex.IsMatch(Mid(r.Subfield, 29, 1), "[\#acfilmosuz\|\s]") Then
+                            If Not Regex.IsMatch(Mid(r.Subfield, 29, 1), "[\#acfilmosuz\|\s]") Then
                                 errors.Add("เขตข้อมูล 008 ตำแหน่งที่ 28 ข้อมูลไม่ถูกต้อง")
                             End If
                         Case MaterialType.Visual
-                            If Regex.IsMatch(Mid(r.Subfield, 19, 3), "(([0-9]{3})|(\-){3}|(n){3}||(-\|){3})") Then
+                            If Not Regex.IsMatch(Mid(r.Subfield, 19, 3), "(([0-9]{3})|(\-){3}|(n){3}||(-\|){3})") Then
                                 errors.Add("เขตข้อมูล 008 ตำแหน่งที่ 18-20 ข้อมูลไม่ถูกต้อง")
                             End If
-                            If Regex.IsMatch(Mid(r.Subfield, 29, 1), "[\#acfilmosuz\|\s]") Then
+                            If Not Regex.IsMatch(Mid(r.Subfield, 29, 1), "[\#acfilmosuz\|\s]") Then
                                 errors.Add("เขตข้อมูล 008 ตำแหน่งที่ 28 ข้อมูลไม่ถูกต้อง")
                             End If
-                            If Regex.IsMatch(Mid(r.Subfield, 34, 1), "[abcdfgiklmnopqrstvwz\|]") Then
+                            If Not Regex.IsMatch(Mid(r.Subfield, 34, 1), "[abcdfgiklmnopqrstvwz\|]") Then
                                 errors.Add("เขตข้อมูล 008 ตำแหน่งที่ 33 ข้อมูลไม่ถูกต้อง")
                             End If
-                            If Regex.IsMatch(Mid(r.Subfield, 35, 1), "[aclnuz\|]") Then
+                            If Not Regex.IsMatch(Mid(r.Subfield, 35, 1), "[aclnuz\|]") Then
                                 errors.Add("เขตข้อมูล 008 ตำแหน่งที่ 34 ข้อมูลไม่ถูกต้อง")
                             End If
                         Case MaterialType.Mixed
-                            If Regex.IsMatch(Mid(r.Subfield, 24, 1), "[\#abcdfoqrs\|\s]") Then
+                            If Not Regex.IsMatch(Mid(r.Subfield, 24, 1), "[\#abcdfoqrs\|\s]") Then
                                 errors.Add("เขตข้อมูล 008 ตำแหน่งที่ 23 ข้อมูลไม่ถูกต้อง")
                             End If
                     End Select

@@ -64,6 +64,17 @@ Public Class LibAnalyzerTests
     End Sub
 
     <Fact>
+    Public Sub RejectsAWrongCodeInTheLeaderAnd008()
+        Dim analyzer As New libAnalyze
+        Dim recType As RecordType, errors As List(Of String) = Nothing
+        ' Leader/08 and 008/22 (target audience) hold "x", a code neither position has.
+        Dim rec As String = MarcRecord.Build("00000namxa2200000 a 4500", "001b00000005", "008250101s2024    th     x      000 0 tha d", "24510$aหนังสือ")
+        Assert.False(analyzer.workingProcess(rec, recType, errors, True))
+        Assert.Equal(RecordType.Reject, recType)
+        Assert.Equal({"leader ตำแหน่งที่ 08 ข้อมูลไม่ถูกต้อง", "เขตข้อมูล 008 ตำแหน่งที่ 22 ข้อมูลไม่ถูกต้อง"}, errors)
+    End Sub
+
+    <Fact>
     Public Sub ConvertsAndChecksIsbns()
         Assert.Equal("9780306406157", Isbn.convert10to13("0306406152"))
         Assert.Equal("0306406152", Isbn.convert13to10("9780306406157"))
