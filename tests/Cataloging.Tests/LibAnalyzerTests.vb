@@ -14,10 +14,10 @@ Public Class LibAnalyzerTests
         libConfig.LocalBibTag = "001"
         With libConfig.DsCat
             .Tag.Clear() : .Subfield.Clear() : .Indicator.Clear() : .Language.Clear() : .Country.Clear()
-            For Each t In {"001", "008", "020", "100", "245", "260"}
+            For Each t In {"001", "008", "020", "100", "245", "260", "880"}
                 .Tag.AddTagRow(t, t, t = "020", "")
             Next
-            For Each sf In {"020a", "100a", "245a", "245b", "245c", "260a", "260b", "260c"}
+            For Each sf In {"020a", "100a", "245a", "245b", "245c", "2456", "260a", "260b", "260c"}
                 .Subfield.AddSubfieldRow(sf.Substring(0, 3), sf.Substring(3), False, "")
             Next
             .Indicator.AddIndicatorRow("245", 1, "1", "")
@@ -72,6 +72,14 @@ Public Class LibAnalyzerTests
         Assert.False(analyzer.workingProcess(rec, recType, errors, True))
         Assert.Equal(RecordType.Reject, recType)
         Assert.Equal({"leader ตำแหน่งที่ 08 ข้อมูลไม่ถูกต้อง", "เขตข้อมูล 008 ตำแหน่งที่ 22 ข้อมูลไม่ถูกต้อง"}, errors)
+    End Sub
+
+    <Fact>
+    Public Sub AcceptsATitleLinkedToItsArabicScriptFieldWrittenRightToLeft()
+        Dim analyzer As New libAnalyze
+        Dim recType As RecordType, errors As List(Of String) = Nothing
+        Dim rec As String = MarcRecord.Build(Leader, "001b00000006", F008, "24510$6880-01$aKitab", "88010$6245-01/(3/r$aكتاب")
+        Assert.True(analyzer.workingProcess(rec, recType, errors, True), String.Join("; ", errors))
     End Sub
 
     <Fact>
