@@ -42,7 +42,12 @@ Public Class PrintInvoice
         Me.InvoiceID = InvoiceID
         If Not getPrinter() Then Exit Sub
         Select Case fintype
-            Case "1", "2"
+            Case "1"
+                dtTemplate = dtPTFineInvTemplate.Copy()
+                ImgPrintLogo = ImgLogoFineSlip
+            Case "2"
+                dtTemplate = dtPTLostInvTemplate.Copy()
+                ImgPrintLogo = ImgLogoLostSlip
             Case "3"
                 dtTemplate = dtPTFinInvTemplate.Copy()
                 ImgPrintLogo = ImgLogoSlip

@@ -38,16 +38,21 @@ Public Module PtMod
     Public intNumHeight As Decimal? = 50
 
     ''' <summary>Receipts of the deposit: the paper of the top-up template (0 none, 1 A4, 2 slip),
-    ''' its margins (left;top;right;bottom) and slip width, each template's lines and logo.</summary>
+    ''' its margins (left;top;right;bottom) and slip width, each template's lines and logo (also of
+    ''' the fine and lost-item receipts).</summary>
     Public printInvoicetype As Integer = 0
     Public Padding() As String
     Public SlipWidth As Integer = 300
     Public dtPTFinInvTemplate As New DataTable
     Public dtPTRefundInvTemplate As New DataTable
     Public dtPTCancelInvTemplate As New DataTable
+    Public dtPTFineInvTemplate As New DataTable
+    Public dtPTLostInvTemplate As New DataTable
     Public ImgLogoSlip As Image
     Public ImgLogorefundSlip As Image
     Public ImgLogocancelSlip As Image
+    Public ImgLogoFineSlip As Image
+    Public ImgLogoLostSlip As Image
 
     Public Const KLF_ACTIVATE As Integer = 1
     Declare Function LoadKeyboardLayout Lib "user32" Alias "LoadKeyboardLayoutA" (ByVal pwszKLID As String, ByVal flags As Integer) As Integer
@@ -69,8 +74,8 @@ Public Module PtMod
     End Sub
 
     ''' <summary>
-    ''' Loads this location's default deposit receipts: top-up (3), refund (4) and cancel (5), their
-    ''' lines and logos; the top-up template's paper decides printInvoicetype.
+    ''' Loads this location's default receipts: fine (1), lost item (2), top-up (3), refund (4) and
+    ''' cancel (5), their lines and logos; the top-up template's paper decides printInvoicetype.
     ''' </summary>
     Public Sub GetInvoiceSetting()
         printInvoicetype = 0
@@ -79,7 +84,7 @@ Public Module PtMod
         sql &= " where setdefault = '1' and locationid = :locationid order by printtype desc"
         Dim dt = db.GetRows(sql, New SQLParam(":locationid", Library.LibConfig.LocationID, OracleDbType.Varchar2, 100))
         If dt Is Nothing Then Exit Sub
-        For Each fintype In {"3", "4", "5"}
+        For Each fintype In {"1", "2", "3", "4", "5"}
             Dim rows = dt.Select("cirfintypeid = '" & fintype & "'")
             If rows.Length = 0 Then Continue For
             Dim data = db.GetRows("select * from lib_cirinvdtempdata where cirinvdtempid = :id and visibletext = '1' order by invdpart, invtempdataid",
@@ -90,6 +95,12 @@ Public Module PtMod
                 logo = loadLogo(r("data").ToString)
             Next
             Select Case fintype
+                Case "1"
+                    dtPTFineInvTemplate = data
+                    ImgLogoFineSlip = logo
+                Case "2"
+                    dtPTLostInvTemplate = data
+                    ImgLogoLostSlip = logo
                 Case "3"
                     printInvoicetype = CInt(rows(0)("printtype"))
                     If rows(0)("padding").ToString <> "" Then Padding = rows(0)("padding").ToString.Split(";"c)

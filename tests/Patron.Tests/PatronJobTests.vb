@@ -304,6 +304,19 @@ Public Class PatronJobTests
     End Sub
 
     <Fact>
+    Public Sub AFineReceiptIsPrintedFromTheFineTemplate()
+        Dim cirid As String = Scalar("select nvl(max(cirid),0)+1 from lib_circulation")
+        db.Execute("insert into lib_circulation (cirid, itemid, userid, checkoutdate, duedate) values (:c, '6003-1', 1002, '25690101', '25690105')", New SQLParam(":c", cirid))
+        db.Execute("insert into lib_cirtransac (fintransacid, cirid, cirfintypeid, invoiceid, realpaymoney, transacdate, transactime, transacofficer, userid) values (:f, :c, 1, :i, 15, '25690110', '101010', 1, 1002)",
+                   New SQLParam(":f", Scalar("select nvl(max(fintransacid),0)+1 from lib_cirtransac")), New SQLParam(":c", cirid), New SQLParam(":i", "TF" & cirid))
+        Patron.PtMod.GetInvoiceSetting()
+        Dim receipt As New Patron.PrintInvoice("1", "TF" & cirid)
+        Assert.True(receipt.MapInvoiceData())
+        Dim lines = CType(GetType(Patron.PrintInvoice).GetField("dtprint", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(receipt), DataTable)
+        Assert.Contains("l\รวมค่าปรับ\r\15 บาท", lines.Rows.Cast(Of DataRow).Select(Function(x) CStr(x(0))))
+    End Sub
+
+    <Fact>
     Public Sub ImportingAFileAddsItsGoodRowsAndListsTheOthers()
         Dim tag As String = NewCode("")
         Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "students" & tag & ".csv")
