@@ -401,6 +401,8 @@ Public Class PrintInvoice
 
 
     Public Sub Print()
+        ' A type with no receipt template was reported by New: there is nothing to print.
+        If dtTemplate Is Nothing Then Exit Sub
         CreateInvoice()
         Dim slipcopy As String = GetSetting("belsavik3_0", "setting", "SlipCopy", "1")
         Try

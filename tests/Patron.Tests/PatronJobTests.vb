@@ -304,6 +304,25 @@ Public Class PatronJobTests
     End Sub
 
     <Fact>
+    Public Sub ADepositRowWithNoReceiptTemplateIsReportedNotPrinted()
+        Dim uid As String = Scalar("select nvl(max(userid),0)+1 from lib_ptuser")
+        db.Execute("insert into lib_ptuser (userid, memberid, barcode, pttypeid, locationid, userstatus, status, locked, priority, currentdeposit) values (:u, 1002, :b, 1, 1, 1, 1, 0, 0, 0)",
+                   New SQLParam(":u", uid), New SQLParam(":b", "M" & uid))
+        ' A fine paid from the deposit (type 6), as Circulation writes it.
+        db.Execute("insert into lib_ptfintransaction (ftid, userid, fttypeid, fininvoicecode, ftdate, fttime, ftfundtransac, ftcurrentamount) values (:f, :u, 6, :i, '25690110', '101010', -20, 0)",
+                   New SQLParam(":f", Scalar("select nvl(max(ftid),0)+1 from lib_ptfintransaction")), New SQLParam(":u", uid), New SQLParam(":i", "F" & uid))
+        Patron.PtMod.GetInvoiceSetting()
+        Dim form = Session.OpenFromMenu(menu, "mnuDeposit")
+        form.WindowState = FormWindowState.Normal
+        form.Size = New Drawing.Size(800, 600)
+        Session.Find(Of TextBox)(form, "txtUserCode").Text = "M" & uid
+        Session.Raise(form, "txtUserCode_KeyDown", Nothing, New KeyEventArgs(Keys.Enter))
+        Dim said = Session.Answering("OK", Sub() Session.Raise(form, "tsbPrintInvoice_Click", Nothing, EventArgs.Empty))
+        Assert.Contains("รูปแบบค่าปรับไม่ถูกต้อง", said)
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub AFineReceiptIsPrintedFromTheFineTemplate()
         Dim cirid As String = Scalar("select nvl(max(cirid),0)+1 from lib_circulation")
         db.Execute("insert into lib_circulation (cirid, itemid, userid, checkoutdate, duedate) values (:c, '6003-1', 1002, '25690101', '25690105')", New SQLParam(":c", cirid))
