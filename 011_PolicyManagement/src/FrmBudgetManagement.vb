@@ -604,7 +604,7 @@ Public Class FrmBudgetManagement
                     Dim upid2 As String = ""
                     Dim parentunit As String = ""
 
-                    strSQL = "Select u.parentunit ,p.AMOUNT From lib_acqunit u,LIB_ACQUNITPOLICY p where u.unitid=p.upid And u.unitid= :upid"
+                    strSQL = "Select u.parentunit ,p.AMOUNT From lib_acqunit u,LIB_ACQUNITPOLICY p where u.unitid=p.unitid And p.upid= :upid"
 
                     comm.CommandText = strSQL
                     comm.Parameters.Add(":upid", _upid)
@@ -833,7 +833,7 @@ Public Class FrmBudgetManagement
                         Next
                     End If
                 End If
-                trans.Rollback()
+                trans.Commit()
                 db.CloseConn()
             End If
         Catch ex As Exception

@@ -364,6 +364,21 @@ Partial Public Class PolicyJobTests
         form.Close()
     End Sub
 
+    <Fact>
+    Public Sub M18_AUnitWithNothingAllocatedIsDeletedFromTheTree()
+        Dim k = LentTheYearBefore()
+        db.Execute("update lib_acqunitpolicy set amount = 0 where upid = :u", New SQLParam(":u", k("SCI")))
+        Dim form As New PolicyManagement.FrmBudgetManagement(k("year"), k("budget"), "0")
+        form.Show()
+        Dim tree = Session.Find(Of TreeView)(form, "trvBudget")
+        tree.SelectedNode = Nodes(tree).First(Function(n) CStr(n.Tag) = k("SCI"))
+        Assert.Single(Session.Answering("Yes", Sub() BudgetMenu(form, "msDelBudget").PerformClick()))
+        ' The science faculty is marked deleted and leaves the tree; the others stay.
+        Assert.Equal("2", Scalar("select status from lib_acqunitpolicy where upid = :u", New SQLParam(":u", k("SCI"))))
+        Assert.Equal({k("LIB"), k("ART")}, Nodes(tree).Select(Function(n) CStr(n.Tag)))
+        form.Close()
+    End Sub
+
     <Theory>
     <InlineData(GetType(PolicyManagement.DlgCopyBudgetStruct))>
     <InlineData(GetType(PolicyManagement.DlgCopyBudgetStruct2))>
