@@ -683,7 +683,8 @@ Public Class DlgSelectBudget2
 
         ' The indexes follow the designer column order: 0 name, 1 amount, 2 balance, 3 pending
         ' balance, 4 upid, 5 unit code, 6 unit id, 7 approver id, 8 status, 9 budget id, 10 parent
-        ' upid. Adding or reordering tree columns shifts every one of these reads.
+        ' upid. Adding or reordering tree columns shifts every one of these reads. The lend and
+        ' transfer flags, which the tree does not show, are read from the unit's row.
         NAMETHAI = tgvBudget.CurrentNode.Cells(0).Value.ToString
         AMOUNT = tgvBudget.CurrentNode.Cells(1).Value.ToString
         BALANCE = tgvBudget.CurrentNode.Cells(2).Value.ToString
@@ -695,6 +696,8 @@ Public Class DlgSelectBudget2
         USERID = tgvBudget.CurrentNode.Cells(7).Value.ToString
 
         statusFlag = tgvBudget.CurrentNode.Cells(8).Value.ToString
+        lendFlag = New BelsaVik.Database.DbExecute().GetResult("select nvl(lendflag, 0) from lib_acqunitpolicy where upid = :upid", New BelsaVik.Database.SQLParam(":upid", UPID))
+        transferFlag = New BelsaVik.Database.DbExecute().GetResult("select nvl(transferflag, 0) from lib_acqunitpolicy where upid = :upid", New BelsaVik.Database.SQLParam(":upid", UPID))
         BUDGETID = tgvBudget.CurrentNode.Cells(9).Value.ToString
 
         MAINYEAR = sYear

@@ -443,7 +443,8 @@ Public Class DlgSelectBudget2
     ''' <summary>
     ''' The cell indexes follow the column order in the designer: 0 name, 1 amount, 2 balance, 3
     ''' estimated balance, 4 upid, 5 code, 6 unitid, 7 approver id, 8 status, 9 budgetid, 10 parent.
-    ''' Reordering the columns changes every value read here.
+    ''' Reordering the columns changes every value read here. The lend and transfer flags, which the
+    ''' tree does not show, are read from the unit's row.
     ''' </summary>
     Private Sub tgvBudget_SelectionChanged(sender As Object, e As EventArgs) Handles tgvBudget.SelectionChanged
         ' When the tree is empty, the properties keep their earlier values.
@@ -457,6 +458,8 @@ Public Class DlgSelectBudget2
         UNITID = tgvBudget.CurrentNode.Cells(6).Value.ToString
         USERID = tgvBudget.CurrentNode.Cells(7).Value.ToString
         statusFlag = tgvBudget.CurrentNode.Cells(8).Value.ToString
+        lendFlag = New BelsaVik.Database.DbExecute().GetResult("select nvl(lendflag, 0) from lib_acqunitpolicy where upid = :upid", New BelsaVik.Database.SQLParam(":upid", UPID))
+        transferFlag = New BelsaVik.Database.DbExecute().GetResult("select nvl(transferflag, 0) from lib_acqunitpolicy where upid = :upid", New BelsaVik.Database.SQLParam(":upid", UPID))
         BUDGETID = tgvBudget.CurrentNode.Cells(9).Value.ToString
         MAINYEAR = sYear
         ' This runs database lookups on every selection change, one per level up the tree plus one

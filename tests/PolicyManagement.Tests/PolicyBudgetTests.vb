@@ -379,6 +379,18 @@ Partial Public Class PolicyJobTests
         form.Close()
     End Sub
 
+    <Fact>
+    Public Sub M18_TheBudgetPickedGivesWhetherItMayLendAndTransfer()
+        Dim k = LentTheYearBefore()
+        db.Execute("update lib_acqunitpolicy set transferflag = 1 where upid = :u", New SQLParam(":u", k("SCI")))
+        Dim pick As New PolicyManagement.DlgSelectBudget2(k("year"))
+        pick.Show()
+        Dim tree = Session.Find(Of BelsaVik.TreeGridView)(pick, "tgvBudget")
+        tree.CurrentCell = tree.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("Colupid").Value) = k("SCI")).Cells(0)
+        Session.Find(Of Button)(pick, "btnOK").PerformClick()
+        Assert.Equal({1, 1}, {pick._LendFlag, pick._TransferFlag})
+    End Sub
+
     <Theory>
     <InlineData(GetType(PolicyManagement.DlgCopyBudgetStruct))>
     <InlineData(GetType(PolicyManagement.DlgCopyBudgetStruct2))>
