@@ -68,6 +68,8 @@ Public Class DlgCopyBudgetStruct
                     ' target id throws here and is reported by the Catch.
                     strSQL = "UPDATE LIB_ACQBUDGET SET COPYFLAG=1 WHERE BUDGETID=" & Long.Parse(_targetBudgetid).ToString() & ""
                     dbExe.Execute(strSQL)
+                Else
+                    Exit Sub
                 End If
             Else
                 Using dlg As Form = New DlgBorrowingDetail(_sourceBudgetid)
@@ -78,6 +80,8 @@ Public Class DlgCopyBudgetStruct
                     If objPolicy.GetPastBudget(_sourceBudgetid, _targetBudgetid, uid) = True Then
                         strSQL = "UPDATE LIB_ACQBUDGET SET COPYFLAG=1 WHERE BUDGETID=" & Long.Parse(_targetBudgetid).ToString() & ""
                         dbExe.Execute(strSQL)
+                    Else
+                        Exit Sub
                     End If
                 Else
                     Exit Sub

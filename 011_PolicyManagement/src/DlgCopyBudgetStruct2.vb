@@ -86,6 +86,8 @@ Public Class DlgCopyBudgetStruct2
                 If GetPastBudget(_sourceBudgetid, _targetBudgetid, unitid) Then
                     strSQL = "UPDATE LIB_ACQBUDGET SET COPYFLAG=1 WHERE BUDGETID= :budgetid"
                     objType.Execute(strSQL, New SQLParam(":budgetid", _targetBudgetid, OracleDbType.Varchar2, 100))
+                Else
+                    Exit Sub
                 End If
             Else
                 Using dlgBD As New DlgBorrowingDetail(_sourceBudgetid)
@@ -100,14 +102,16 @@ Public Class DlgCopyBudgetStruct2
                     If GetPastBudget(_sourceBudgetid, _targetBudgetid, unitid) Then
                         strSQL = "UPDATE LIB_ACQBUDGET SET COPYFLAG=1 WHERE BUDGETID= :budgetid"
                         objType.Execute(strSQL, New SQLParam(":budgetid", _targetBudgetid, OracleDbType.Varchar2, 100))
+                    Else
+                        Exit Sub
                     End If
                 Else
                     Exit Sub
                 End If
                 End Using
             End If
-            ' Reached only when the copy ran. Closing the borrowing dialog without OK leaves this
-            ' dialog open.
+            ' Reached only when the copy ran. Closing the borrowing dialog without OK, or a copy that
+            ' failed, leaves this dialog open.
             Me.DialogResult = DialogResult.OK
             Me.Close()
         Catch ex As Exception
