@@ -110,7 +110,7 @@ Public Class FrmInvSetting
         Dim rslt As String = db.GetResult(sqlText, New SQLParam(":GroupName", "Inventory", OracleDbType.Varchar2, 100))
         If rslt = "" AndAlso db.GetError <> "" Then
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 3, "1") & vbCrLf & db.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-        Else
+        ElseIf rslt <> "" Then
             ' The query joins the two columns as "url|download". picPath is the upload target and
             ' dwnPath is the base of the stored image address.
             picPath = rslt.Split("|"c)(0)

@@ -106,6 +106,18 @@ Partial Public Class PolicyJobTests
     End Sub
 
     <Fact>
+    Public Sub M20_TheInventorySettingsOpenWhenNoFileAddressIsSetForInventory()
+        db.Execute("delete from lib_fileurl where groupname='Inventory'")
+        Try
+            Dim form = Open("mnuInvSetting")
+            Assert.IsType(Of PolicyManagement.FrmInvSetting)(form)
+            form.Close()
+        Finally
+            db.Execute("insert into lib_fileurl (groupname, url, download) values ('Inventory', 'ftp://127.0.0.1/Inventory', 'http://127.0.0.1/Inventory')")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub M22_AnIndexRuleOfATagAndTypeIsTakenOnce()
         db.Execute("delete from lib_ipolicy where type='CALLLOCAL'")
         For Each expected In {DialogResult.OK, DialogResult.None}
