@@ -176,7 +176,8 @@ Public NotInheritable Class FrmHold008
                 aa = dt_detail.Select(str)
         End Select
 
-        dt_008.Rows.Add("14", "Number Of units", aa(0)(1).ToString, TagContent.Substring(14, 1).ToString)
+        ' A digit (1-9) has no row of its own, so it is shown as "n - Number of units".
+        dt_008.Rows.Add("14", "Number Of units", If(aa.Length > 0, aa(0)(1).ToString, TagContent.Substring(14, 1) & " - Number of units"), TagContent.Substring(14, 1).ToString)
 
         Select Case TagContent.Substring(15, 1).ToString()
             Case " "

@@ -214,6 +214,16 @@ Partial Public Class PolicyJobTests
     End Sub
 
     <Fact>
+    Public Sub M25_AHoldingsFixedFieldWithANumberOfUnitsIsShownAndSavedAsItWas()
+        Const field As String = "2612184p    8l2y1001abeng0261218"
+        Dim dialog As New PolicyManagement.FrmHold008(field)
+        dialog.Show()
+        Session.Find(Of Button)(dialog, "btnSave").PerformClick()
+        Assert.Equal(field, dialog.ReturnTag)
+        dialog.Close()
+    End Sub
+
+    <Fact>
     Public Sub M26_ALanguageIsLinkedForSubjectHeadings()
         Dim form = Open("mnuAuthLinkLang")
         Dim selected = Session.Find(Of DataGridView)(form, "dgvSelectedLanguage")
