@@ -13,7 +13,7 @@ Partial Public Class FrmBudgetTransaction
     '//BORROW
 
     ''' <summary>
-    ''' Fills the pay fields from row 0 of the bortype 1 query, not from the row selected in
+    ''' Fills the pay fields from the bortype 1 borrowing whose number is in the row selected in
     ''' dgvLend, and then looks up both units. Any exception, including an empty result where
     ''' Rows(0) throws, is swallowed, so the fields keep the values from the previous call.
     ''' </summary>
@@ -25,12 +25,10 @@ Partial Public Class FrmBudgetTransaction
             strSQL = "select br.* , (select unitnamethai from lib_acqunit where unitid=br.borrower) as uborrower"
             strSQL += " ,(select unitnamethai from lib_acqunit where unitid=br.lender) as ulender"
             strSQL += " from lib_acqborrowing br"
-            strSQL += " where br.bortype = 1"
-            ' Rows come by bordate ascending, and within one date by bortime descending, so row 0
-            ' is the latest time on the earliest date.
+            strSQL += " where br.bortype = 1 and br.borid = :borid"
             strSQL += " order by br.bordate,br.bortime desc"
 
-            tblLend = exc.GetRows(strSQL)
+            tblLend = exc.GetRows(strSQL, New SQLParam(":borid", dgvLend.CurrentRow.Cells("ColDOC2").Value.ToString))
 
             '//ข้อมูลที่ใช้ router อจล3
             _payUnit = tblLend.Rows(0)("borrower").ToString

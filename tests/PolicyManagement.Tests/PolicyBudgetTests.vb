@@ -239,6 +239,25 @@ Partial Public Class PolicyJobTests
                      String.Join("|", doc("subject"), doc("footer"), doc("fromname"), doc("toname")))
     End Sub
 
+    <Fact>
+    Public Sub M19_ALoanPickedOnTheLendingListIsTheOneItsPayDetailsComeFrom()
+        ' Science (upid 2) lent to arts twice; the older loan (902) comes first in the borrowing table.
+        For Each l In {"902 25000101", "903 25691216"}
+            Dim p = l.Split(" "c)
+            db.Execute("insert into lib_acqborrowing (borid, borcode, borrower, lender, bordate, bortime, boramount, borstatus, bortype, officerid, payflag) values (:b, :b2, 3, 2, :d, '100000', 500, 1, 1, 1, 0)",
+                       New SQLParam(":b", p(0)), New SQLParam(":b2", "000" & p(0)), New SQLParam(":d", p(1)))
+            db.Execute("insert into lib_acqtransaction (unitid, upid, budgetid, acqtstdocno, acqtstdate, acqtsttime, balancestart, realamount, realbalance, tempamount, tempbalance, tstypeid, note) values (2, 2, 1, :doc, :d, '100000', 0, -500, 0, -500, 0, 8, 'ART')",
+                       New SQLParam(":doc", "000" & p(0) & ".docx"), New SQLParam(":d", p(1)))
+        Next
+        Dim form = Open("mnuTransaction")
+        Dim tree = Session.Find(Of TreeView)(form, "trvBudget")
+        tree.SelectedNode = Nodes(tree).First(Function(n) CStr(n.Tag) = "2")
+        Dim lend = Session.Find(Of DataGridView)(form, "dgvLend")
+        lend.CurrentCell = lend.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("ColDOC2").Value) = "000903").Cells("ColDOC2")
+        Assert.Equal("903", CStr(form.GetType.GetField("curBorID", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form)))
+        form.Close()
+    End Sub
+
     ''' <summary>
     ''' Two budget years of their own: in the first (closed since) the arts faculty borrowed 1,760 from
     ''' science and has not paid it back; the next waits for allocation, its structure copied and
