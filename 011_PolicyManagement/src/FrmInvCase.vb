@@ -499,6 +499,7 @@ Public Class FrmInvCase
             MessageBox.Show(String.Format("{0}.{1}.{2}.{3}", "01", formID, 11, "1") & vbCrLf & db.GetError, "", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
+        If ds = "" Then Exit Sub
 
         ' lib_fileurl gives "url|download": the first part is the upload target and the second is
         ' the base URL that maps are downloaded from.

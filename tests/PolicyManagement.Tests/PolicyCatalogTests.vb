@@ -106,12 +106,14 @@ Partial Public Class PolicyJobTests
     End Sub
 
     <Fact>
-    Public Sub M20_TheInventorySettingsOpenWhenNoFileAddressIsSetForInventory()
+    Public Sub M20_TheInventorySettingsAndACaseOpenWhenNoFileAddressIsSetForInventory()
         db.Execute("delete from lib_fileurl where groupname='Inventory'")
         Try
             Dim form = Open("mnuInvSetting")
             Assert.IsType(Of PolicyManagement.FrmInvSetting)(form)
             form.Close()
+            db.Execute("insert into lib_invfloor (floorid, floorname, locationid) values (902, 'Floor 902', 1)")
+            Call New PolicyManagement.FrmInvCase("902").Close()
         Finally
             db.Execute("insert into lib_fileurl (groupname, url, download) values ('Inventory', 'ftp://127.0.0.1/Inventory', 'http://127.0.0.1/Inventory')")
         End Try
