@@ -304,13 +304,18 @@ Partial Public Class FrmCirReturn
 
 
             ' The deposit is checked only when partial deposit is allowed and payment type "2" is
-            ' chosen. Yes opens the top-up and reloads the balance, and No cancels the payment.
+            ' chosen. Yes opens the top-up and reloads the balance, and No cancels the payment, as
+            ' does a balance still too low after the top-up.
             If CirMod.PartDeposit And cboPaymenttype.SelectedValue.ToString = "2" Then
                 If objPatron.CurrentDeposit < CDbl(txtamountpay.Text.Trim) Then
                     If MessageBox.Show(getMessage("เงินประกันคงเหลือไม่เพียงพอ ต้องการเติมเงินประกันหรือไม่?"), "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                         CirItfPatron.LoadPatronDeposit(objPatron.rPatronid)
                         objPatron.CurrentDeposit = CirPatron.GetCurrentDeposit(objPatron.rPatronid)
                         objUcPatron.lblcurrentDeposit.Text = objPatron.CurrentDeposit.ToString
+                        If objPatron.CurrentDeposit < CDbl(txtamountpay.Text.Trim) Then
+                            MessageBox.Show(getMessage("โปรดเติมเงินประกัน"))
+                            Exit Sub
+                        End If
                     Else
                         Exit Sub
                     End If

@@ -109,6 +109,11 @@ Partial Public Class FrmCirReturn
                                     CirItfPatron.LoadPatronDeposit(patron.rPatronid)
                                     patron.CurrentDeposit = CirPatron.GetCurrentDeposit(patron.rPatronid)
                                     objUcPatron.lblcurrentDeposit.Text = patron.CurrentDeposit.ToString
+                                    If patron.CurrentDeposit < CDbl(drPatron("itemfine")) Then
+                                        MessageBox.Show(getMessage("โปรดเติมเงินประกัน"))
+                                        btnAllPay.Enabled = True
+                                        Exit Sub
+                                    End If
                                 Else
                                     btnAllPay.Enabled = True
                                     Exit Sub

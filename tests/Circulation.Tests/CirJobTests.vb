@@ -202,12 +202,22 @@ Public Class CirJobTests
             pay.SelectedIndex = Enumerable.Range(0, pay.Items.Count).First(Function(i) CType(pay.Items(i), DataRowView)("cpid").ToString = "2")
             Ctl(Of CheckBox)(ret, "chkreturnfine").Checked = True
             ' The fine of 10 is more than the deposit of 5, so a top-up is offered first (its screen is closed unused).
-            Dim asked = AskWithDialog(Of Form)(Sub(f)
-                                                   If f.GetType.FullName.Contains("CommonDialog") Then f.AcceptButton.PerformClick()
-                                                   If f.GetType.Name = "FrmPTRefill" Then f.Close()
-                                               End Sub, "Yes", Sub() Raise(ret, "btnAllPay_Click", Nothing, EventArgs.Empty))
+            Dim closeTopUp As Action(Of Form) = Sub(f)
+                                                    If f.GetType.FullName.Contains("CommonDialog") Then f.AcceptButton.PerformClick()
+                                                    If f.GetType.Name = "FrmPTRefill" Then f.Close()
+                                                End Sub
+            Dim asked = AskWithDialog(closeTopUp, "Yes", Sub() Raise(ret, "btnAllPay_Click", Nothing, EventArgs.Empty))
             Assert.Contains(asked, Function(m) m.StartsWith("เงินประกันคงเหลือไม่เพียงพอ"))
             Assert.DoesNotContain(asked, Function(m) m.StartsWith("03."))
+            ' Nothing was added, so the fine stays unpaid and the deposit untouched.
+            Assert.Equal(5, CDbl(Scalar("select currentdeposit from lib_ptuser where userid = 1002")))
+            ' So is the fine tab's payment of it from the deposit.
+            Ctl(Of DataGridView)(ret, "dgvPatronpay").Rows(0).Cells("ColPatronpayCheck").Value = True
+            Ctl(Of TextBox)(ret, "txtamountpay").Text = "10"
+            pay = Ctl(Of ComboBox)(ret, "cboPaymenttype")
+            pay.SelectedIndex = Enumerable.Range(0, pay.Items.Count).First(Function(i) CType(pay.Items(i), DataRowView)("cpid").ToString = "2")
+            AskWithDialog(closeTopUp, "Yes", Sub() Raise(ret, "btnNormalPay_Click", Nothing, EventArgs.Empty))
+            Assert.Equal(5, CDbl(Scalar("select currentdeposit from lib_ptuser where userid = 1002")))
             ret.Close()
         Finally
             db.Execute("update lib_ptuser set currentdeposit = :d where userid = 1002", New SQLParam(":d", deposit))
